@@ -1,0 +1,168 @@
+Option Strict Off
+Option Explicit On
+
+<global.System.Data.Linq.Mapping.TableAttribute()>  _
+Partial Public Class PR_DirectDepositInfo
+	Implements System.ComponentModel.INotifyPropertyChanging, System.ComponentModel.INotifyPropertyChanged
+	
+	Private Shared emptyChangingEventArgs As System.ComponentModel.PropertyChangingEventArgs = New System.ComponentModel.PropertyChangingEventArgs(String.Empty)
+	
+	Private _ABANumber As String
+	
+	Private _AccountNumber As String
+	
+	Private _Savings As System.Nullable(Of Boolean)
+	
+	Private _EmpID As System.Nullable(Of Long)
+	
+	Private _Id As Long
+	
+	Private _CreateDate As System.Nullable(Of Date)
+	
+	Private _ChangedDate As System.Nullable(Of Date)
+	
+	Private _ActiveAccount As System.Nullable(Of Boolean)
+	
+	Private _AmountOrPercentage As System.Nullable(Of Decimal)
+	
+	Private _PercentageDirectDeposit As System.Nullable(Of Boolean)
+	
+	Private _PR_EmployeeInfo As System.Data.Linq.EntityRef(Of PR_EmployeeInfo)
+	
+	Public Sub New()
+		MyBase.New
+	End Sub
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ABANumber", DbType:="NVarChar(40)")>  _
+	Public Property ABANumber() As String
+		Get
+			Return Me._ABANumber
+		End Get
+		Set
+			Me._ABANumber = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_AccountNumber", DbType:="NVarChar(50)")>  _
+	Public Property AccountNumber() As String
+		Get
+			Return Me._AccountNumber
+		End Get
+		Set
+			Me._AccountNumber = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Savings", DbType:="Bit")>  _
+	Public Property Savings() As System.Nullable(Of Boolean)
+		Get
+			Return Me._Savings
+		End Get
+		Set
+			Me._Savings = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EmpID", DbType:="BigInt")>  _
+	Public Property EmpID() As System.Nullable(Of Long)
+		Get
+			Return Me._EmpID
+		End Get
+		Set
+			Me._EmpID = value
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true)>  _
+	Public Property Id() As Long
+		Get
+			Return Me._Id
+		End Get
+		Set
+			Me._Id = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CreateDate", DbType:="DateTime")>  _
+	Public Property CreateDate() As System.Nullable(Of Date)
+		Get
+			Return Me._CreateDate
+		End Get
+		Set
+			Me._CreateDate = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ChangedDate", DbType:="DateTime")>  _
+	Public Property ChangedDate() As System.Nullable(Of Date)
+		Get
+			Return Me._ChangedDate
+		End Get
+		Set
+			Me._ChangedDate = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ActiveAccount", DbType:="Bit")>  _
+	Public Property ActiveAccount() As System.Nullable(Of Boolean)
+		Get
+			Return Me._ActiveAccount
+		End Get
+		Set
+			Me._ActiveAccount = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_AmountOrPercentage", DbType:="Decimal(18,2)")>  _
+	Public Property AmountOrPercentage() As System.Nullable(Of Decimal)
+		Get
+			Return Me._AmountOrPercentage
+		End Get
+		Set
+			Me._AmountOrPercentage = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PercentageDirectDeposit", DbType:="Bit")>  _
+	Public Property PercentageDirectDeposit() As System.Nullable(Of Boolean)
+		Get
+			Return Me._PercentageDirectDeposit
+		End Get
+		Set
+			Me._PercentageDirectDeposit = value
+		End Set
+	End Property
+	
+	<global.System.Data.Linq.Mapping.AssociationAttribute(Name:="EmpID", Storage:="_PR_EmployeeInfo", ThisKey:="EmpID,EmpID,EmpID,EmpID", OtherKey:="Id,Id,Id,Id", IsForeignKey:=true)>  _
+	Public Property PR_EmployeeInfo() As PR_EmployeeInfo
+		Get
+			Return Me._PR_EmployeeInfo.Entity
+		End Get
+		Set
+			Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
+			If (Not (previousValue) Is value) Then
+				Me._PR_EmployeeInfo.Entity = Nothing
+				If (Not (previousValue) Is Nothing) Then
+					previousValue.PR_DirectDepositInfo.Remove(Me)
+				End If
+				Me._PR_EmployeeInfo.Entity = value
+				If (Not (value) Is Nothing) Then
+					value.PR_DirectDepositInfo.Add(Me)
+					Me._EmpID = value.Id
+				Else
+					Me._EmpID = New System.Nullable(Of Long)()
+				End If
+			End If
+		End Set
+	End Property
+	
+	Public Event PropertyChanging As System.ComponentModel.PropertyChangingEventHandler Implements System.ComponentModel.INotifyPropertyChanging.PropertyChanging
+	
+	Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+	
+	Protected Overridable Sub SendPropertyChanging()
+	End Sub
+	
+	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
+	End Sub
+End Class

@@ -1,0 +1,733 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.ComponentModel
+Imports System.Data
+Imports System.Data.Linq
+Imports System.Data.Linq.Mapping
+
+<Global.System.Data.Linq.Mapping.TableAttribute()>  _
+Partial Public Class PR_PayInformation
+    Implements System.ComponentModel.INotifyPropertyChanging, System.ComponentModel.INotifyPropertyChanged
+    
+    ''' <summary>
+    ''' One shared instance serves every changing event, so its property name is always empty. A
+    ''' PropertyChanging listener cannot tell from these args which property is about to change,
+    ''' only that this record is.
+    ''' </summary>
+    Private Shared emptyChangingEventArgs As PropertyChangingEventArgs = New PropertyChangingEventArgs(String.Empty)
+    
+    Private _TaxMethod As Nullable(Of Short)
+    
+    Private _PayMethod As String
+    
+    Private _Rate As Nullable(Of Single)
+    
+    Private _RegHours As Nullable(Of Integer)
+    
+    Private _OTHours As Nullable(Of Integer)
+    
+    Private _DTHours As Nullable(Of Integer)
+    
+    Private _RegAmount As Nullable(Of Decimal)
+    
+    Private _OTAmount As Nullable(Of Decimal)
+    
+    Private _DTAmount As Nullable(Of Decimal)
+    
+    Private _PCNumber As Nullable(Of Single)
+    
+    Private _PCAmount As Nullable(Of Decimal)
+    
+    Private _TotalAmount As Nullable(Of Decimal)
+    
+    Private _WorkCompRate As Nullable(Of Single)
+    
+    Private _StateCode As String
+    
+    Private _SUICode As String
+    
+    Private _DeptID As Nullable(Of Long)
+    
+    Private _PostID As Nullable(Of Long)
+    
+    Private _Id As Long
+    
+    Private _StateOtherCode As String
+    
+    Private _IdDescription As Nullable(Of Long)
+    
+    Private _PayType As Nullable(Of Boolean)
+    
+    Private _IdLocal As Nullable(Of Long)
+    
+    Private _IdOtherLocal As Nullable(Of Long)
+    
+    Private _EFlagInfo As Nullable(Of Integer)
+    
+    Private _PTFlagInfo As Nullable(Of Integer)
+    
+    ''' <summary>
+    ''' EntityRef is a structure, so these fields are usable without being assigned in the
+    ''' constructor. An unloaded or unset reference returns Nothing from Entity.
+    ''' </summary>
+    Private _Main_CheckRegister As EntityRef(Of Main_CheckRegister)
+    
+    Private _Main_Departments As EntityRef(Of Main_Departments)
+    
+    Private _PR_Descriptions As EntityRef(Of PR_Descriptions)
+    
+    Private _PR_LocalityCode As EntityRef(Of PR_LocalityCode)
+    
+    Private _OtherLocalID As EntityRef(Of PR_LocalityCode)
+    
+    #Region "Extensibility Method Definitions"
+    Partial Private Sub OnLoaded()
+    End Sub
+    Partial Private Sub OnValidate(ByVal action As ChangeAction)
+    End Sub
+    Partial Private Sub OnCreated()
+    End Sub
+    Partial Private Sub OnTaxMethodChanging(ByVal value As Nullable(Of Short))
+    End Sub
+    Partial Private Sub OnTaxMethodChanged()
+    End Sub
+    Partial Private Sub OnPayMethodChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnPayMethodChanged()
+    End Sub
+    Partial Private Sub OnRateChanging(ByVal value As Nullable(Of Single))
+    End Sub
+    Partial Private Sub OnRateChanged()
+    End Sub
+    Partial Private Sub OnRegHoursChanging(ByVal value As Nullable(Of Integer))
+    End Sub
+    Partial Private Sub OnRegHoursChanged()
+    End Sub
+    Partial Private Sub OnOTHoursChanging(ByVal value As Nullable(Of Integer))
+    End Sub
+    Partial Private Sub OnOTHoursChanged()
+    End Sub
+    Partial Private Sub OnDTHoursChanging(ByVal value As Nullable(Of Integer))
+    End Sub
+    Partial Private Sub OnDTHoursChanged()
+    End Sub
+    Partial Private Sub OnRegAmountChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnRegAmountChanged()
+    End Sub
+    Partial Private Sub OnOTAmountChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnOTAmountChanged()
+    End Sub
+    Partial Private Sub OnDTAmountChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnDTAmountChanged()
+    End Sub
+    Partial Private Sub OnPCNumberChanging(ByVal value As Nullable(Of Single))
+    End Sub
+    Partial Private Sub OnPCNumberChanged()
+    End Sub
+    Partial Private Sub OnPCAmountChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPCAmountChanged()
+    End Sub
+    Partial Private Sub OnTotalAmountChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnTotalAmountChanged()
+    End Sub
+    Partial Private Sub OnWorkCompRateChanging(ByVal value As Nullable(Of Single))
+    End Sub
+    Partial Private Sub OnWorkCompRateChanged()
+    End Sub
+    Partial Private Sub OnStateCodeChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnStateCodeChanged()
+    End Sub
+    Partial Private Sub OnSUICodeChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnSUICodeChanged()
+    End Sub
+    Partial Private Sub OnDeptIDChanging(ByVal value As Nullable(Of Long))
+    End Sub
+    Partial Private Sub OnDeptIDChanged()
+    End Sub
+    Partial Private Sub OnPostIDChanging(ByVal value As Nullable(Of Long))
+    End Sub
+    Partial Private Sub OnPostIDChanged()
+    End Sub
+    Partial Private Sub OnIdChanging(ByVal value As Long)
+    End Sub
+    Partial Private Sub OnIdChanged()
+    End Sub
+    Partial Private Sub OnStateOtherCodeChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnStateOtherCodeChanged()
+    End Sub
+    Partial Private Sub OnIdDescriptionChanging(ByVal value As Nullable(Of Long))
+    End Sub
+    Partial Private Sub OnIdDescriptionChanged()
+    End Sub
+    Partial Private Sub OnPayTypeChanging(ByVal value As Nullable(Of Boolean))
+    End Sub
+    Partial Private Sub OnPayTypeChanged()
+    End Sub
+    Partial Private Sub OnIdLocalChanging(ByVal value As Nullable(Of Long))
+    End Sub
+    Partial Private Sub OnIdLocalChanged()
+    End Sub
+    Partial Private Sub OnIdOtherLocalChanging(ByVal value As Nullable(Of Long))
+    End Sub
+    Partial Private Sub OnIdOtherLocalChanged()
+    End Sub
+    Partial Private Sub OnEFlagInfoChanging(ByVal value As Nullable(Of Integer))
+    End Sub
+    Partial Private Sub OnEFlagInfoChanged()
+    End Sub
+    Partial Private Sub OnPTFlagInfoChanging(ByVal value As Nullable(Of Integer))
+    End Sub
+    Partial Private Sub OnPTFlagInfoChanged()
+    End Sub
+    #End Region
+    
+    ''' <summary>
+    ''' OnCreated runs after all fields hold their defaults: Nothing for every nullable field and
+    ''' string, and 0 for Id. An implementation can set starting values here.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New
+        ' Implementations of OnCreated that assign properties go through the setters, so listeners
+        ' attached later do not see those changes.
+        OnCreated
+    End Sub
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_TaxMethod", DbType:="SmallInt")>  _
+    Public Property TaxMethod() As Nullable(Of Short)
+        Get
+            Return Me._TaxMethod
+        End Get
+        Set
+            ' Nullable equality treats two empty values as equal, so setting null over null raises
+            ' nothing and does not mark the record dirty. This is the same pattern every scalar
+            ' property below follows.
+            If (Me._TaxMethod.Equals(value) = false) Then
+                ' This hook runs before any event is raised and before the field changes. If an
+                ' implementation throws, the value and the change state both stay as they were.
+                Me.OnTaxMethodChanging(value)
+                ' The changing event must fire before the field is written. LINQ to SQL change
+                ' tracking reacts to it by keeping the record's current values as originals.
+                ' Moving the assignment above it would record the new value as the original, and
+                ' the update could be lost or miscompared on submit.
+                Me.SendPropertyChanging
+                Me._TaxMethod = value
+                ' The string passed must match the property name exactly. Bindings and listeners
+                ' match on it, so renaming the property means changing this text as well.
+                Me.SendPropertyChanged("TaxMethod")
+                Me.OnTaxMethodChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' The column holds one character. A longer value is not checked here and fails only when the
+    ''' database receives it on submit.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayMethod", DbType:="NVarChar(1)")>  _
+    Public Property PayMethod() As String
+        Get
+            Return Me._PayMethod
+        End Get
+        Set
+            ' String.Equals is ordinal and case-sensitive, so "a" over "A" counts as a change.
+            ' Null and an empty string are different values here, and switching between them
+            ' raises both events.
+            If (String.Equals(Me._PayMethod, value) = false) Then
+                Me.OnPayMethodChanging(value)
+                Me.SendPropertyChanging
+                Me._PayMethod = value
+                Me.SendPropertyChanged("PayMethod")
+                Me.OnPayMethodChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' Real maps to Single, which holds about seven significant digits. 15.5 is stored exactly, but
+    ''' 0.1 is not, so comparing a reloaded rate with = against a Decimal or Double literal can
+    ''' fail.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Rate", DbType:="Real")>  _
+    Public Property Rate() As Nullable(Of Single)
+        Get
+            Return Me._Rate
+        End Get
+        Set
+            If (Me._Rate.Equals(value) = false) Then
+                Me.OnRateChanging(value)
+                Me.SendPropertyChanging
+                Me._Rate = value
+                Me.SendPropertyChanged("Rate")
+                Me.OnRateChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' Hours are whole numbers in the database and in this type. A value such as 7.5 cannot be
+    ''' held, so any fractional-hour convention has to live in the code that fills this.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_RegHours", DbType:="Int")>  _
+    Public Property RegHours() As Nullable(Of Integer)
+        Get
+            Return Me._RegHours
+        End Get
+        Set
+            If (Me._RegHours.Equals(value) = false) Then
+                Me.OnRegHoursChanging(value)
+                Me.SendPropertyChanging
+                Me._RegHours = value
+                Me.SendPropertyChanged("RegHours")
+                Me.OnRegHoursChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_OTHours", DbType:="Int")>  _
+    Public Property OTHours() As Nullable(Of Integer)
+        Get
+            Return Me._OTHours
+        End Get
+        Set
+            If (Me._OTHours.Equals(value) = false) Then
+                Me.OnOTHoursChanging(value)
+                Me.SendPropertyChanging
+                Me._OTHours = value
+                Me.SendPropertyChanged("OTHours")
+                Me.OnOTHoursChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DTHours", DbType:="Int")>  _
+    Public Property DTHours() As Nullable(Of Integer)
+        Get
+            Return Me._DTHours
+        End Get
+        Set
+            If (Me._DTHours.Equals(value) = false) Then
+                Me.OnDTHoursChanging(value)
+                Me.SendPropertyChanging
+                Me._DTHours = value
+                Me.SendPropertyChanged("DTHours")
+                Me.OnDTHoursChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' The amount columns keep two decimal places. For example, 12.345 set here does not survive a
+    ''' save-and-reload as 12.345, so totals compared before and after saving can differ in the last
+    ''' place.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_RegAmount", DbType:="Decimal(18,2)")>  _
+    Public Property RegAmount() As Nullable(Of Decimal)
+        Get
+            Return Me._RegAmount
+        End Get
+        Set
+            If (Me._RegAmount.Equals(value) = false) Then
+                Me.OnRegAmountChanging(value)
+                Me.SendPropertyChanging
+                Me._RegAmount = value
+                Me.SendPropertyChanged("RegAmount")
+                Me.OnRegAmountChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_OTAmount", DbType:="Decimal(18,2)")>  _
+    Public Property OTAmount() As Nullable(Of Decimal)
+        Get
+            Return Me._OTAmount
+        End Get
+        Set
+            If (Me._OTAmount.Equals(value) = false) Then
+                Me.OnOTAmountChanging(value)
+                Me.SendPropertyChanging
+                Me._OTAmount = value
+                Me.SendPropertyChanged("OTAmount")
+                Me.OnOTAmountChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DTAmount", DbType:="Decimal(18,2)")>  _
+    Public Property DTAmount() As Nullable(Of Decimal)
+        Get
+            Return Me._DTAmount
+        End Get
+        Set
+            If (Me._DTAmount.Equals(value) = false) Then
+                Me.OnDTAmountChanging(value)
+                Me.SendPropertyChanging
+                Me._DTAmount = value
+                Me.SendPropertyChanged("DTAmount")
+                Me.OnDTAmountChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PCNumber", DbType:="Real")>  _
+    Public Property PCNumber() As Nullable(Of Single)
+        Get
+            Return Me._PCNumber
+        End Get
+        Set
+            ' Single.Equals counts NaN as equal to NaN. Setting NaN over NaN therefore raises no
+            ' events, even though NaN = NaN is false.
+            If (Me._PCNumber.Equals(value) = false) Then
+                Me.OnPCNumberChanging(value)
+                Me.SendPropertyChanging
+                Me._PCNumber = value
+                Me.SendPropertyChanged("PCNumber")
+                Me.OnPCNumberChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PCAmount", DbType:="Decimal(18,2)")>  _
+    Public Property PCAmount() As Nullable(Of Decimal)
+        Get
+            Return Me._PCAmount
+        End Get
+        Set
+            If (Me._PCAmount.Equals(value) = false) Then
+                Me.OnPCAmountChanging(value)
+                Me.SendPropertyChanging
+                Me._PCAmount = value
+                Me.SendPropertyChanged("PCAmount")
+                Me.OnPCAmountChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_TotalAmount", DbType:="Decimal(18,2)")>  _
+    Public Property TotalAmount() As Nullable(Of Decimal)
+        Get
+            Return Me._TotalAmount
+        End Get
+        Set
+            If (Me._TotalAmount.Equals(value) = false) Then
+                Me.OnTotalAmountChanging(value)
+                Me.SendPropertyChanging
+                Me._TotalAmount = value
+                Me.SendPropertyChanged("TotalAmount")
+                Me.OnTotalAmountChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_WorkCompRate", DbType:="Real")>  _
+    Public Property WorkCompRate() As Nullable(Of Single)
+        Get
+            Return Me._WorkCompRate
+        End Get
+        Set
+            If (Me._WorkCompRate.Equals(value) = false) Then
+                Me.OnWorkCompRateChanging(value)
+                Me.SendPropertyChanging
+                Me._WorkCompRate = value
+                Me.SendPropertyChanged("WorkCompRate")
+                Me.OnWorkCompRateChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' Two characters are allowed, as in StateCode, SUICode and StateOtherCode. A longer string is
+    ''' accepted by the setter and rejected by the database on submit.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_StateCode", DbType:="NVarChar(2)")>  _
+    Public Property StateCode() As String
+        Get
+            Return Me._StateCode
+        End Get
+        Set
+            If (String.Equals(Me._StateCode, value) = false) Then
+                Me.OnStateCodeChanging(value)
+                Me.SendPropertyChanging
+                Me._StateCode = value
+                Me.SendPropertyChanged("StateCode")
+                Me.OnStateCodeChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SUICode", DbType:="NVarChar(2)")>  _
+    Public Property SUICode() As String
+        Get
+            Return Me._SUICode
+        End Get
+        Set
+            If (String.Equals(Me._SUICode, value) = false) Then
+                Me.OnSUICodeChanging(value)
+                Me.SendPropertyChanging
+                Me._SUICode = value
+                Me.SendPropertyChanged("SUICode")
+                Me.OnSUICodeChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DeptID", DbType:="BigInt")>  _
+    Public Property DeptID() As Nullable(Of Long)
+        Get
+            Return Me._DeptID
+        End Get
+        Set
+            If (Me._DeptID.Equals(value) = false) Then
+                Me.OnDeptIDChanging(value)
+                Me.SendPropertyChanging
+                Me._DeptID = value
+                Me.SendPropertyChanged("DeptID")
+                Me.OnDeptIDChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PostID", DbType:="BigInt")>  _
+    Public Property PostID() As Nullable(Of Long)
+        Get
+            Return Me._PostID
+        End Get
+        Set
+            If (Me._PostID.Equals(value) = false) Then
+                Me.OnPostIDChanging(value)
+                Me.SendPropertyChanging
+                Me._PostID = value
+                Me.SendPropertyChanged("PostID")
+                Me.OnPostIDChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' The database assigns this key on insert, and AutoSync copies it back afterwards. Before the
+    ''' first submit a new record holds 0, so 0 cannot be told apart for unsaved records.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true)>  _
+    Public Property Id() As Long
+        Get
+            Return Me._Id
+        End Get
+        Set
+            ' Long is not nullable, so plain equality is enough here. It is the one setter that
+            ' does not use Equals on a Nullable.
+            If ((Me._Id = value)  _
+                        = false) Then
+                Me.OnIdChanging(value)
+                Me.SendPropertyChanging
+                Me._Id = value
+                Me.SendPropertyChanged("Id")
+                Me.OnIdChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_StateOtherCode", DbType:="NVarChar(2)")>  _
+    Public Property StateOtherCode() As String
+        Get
+            Return Me._StateOtherCode
+        End Get
+        Set
+            If (String.Equals(Me._StateOtherCode, value) = false) Then
+                Me.OnStateOtherCodeChanging(value)
+                Me.SendPropertyChanging
+                Me._StateOtherCode = value
+                Me.SendPropertyChanged("StateOtherCode")
+                Me.OnStateOtherCodeChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="idDescription", Storage:="_IdDescription", DbType:="BigInt")>  _
+    Public Property IdDescription() As Nullable(Of Long)
+        Get
+            Return Me._IdDescription
+        End Get
+        Set
+            If (Me._IdDescription.Equals(value) = false) Then
+                Me.OnIdDescriptionChanging(value)
+                Me.SendPropertyChanging
+                Me._IdDescription = value
+                Me.SendPropertyChanged("IdDescription")
+                Me.OnIdDescriptionChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' A nullable Bit has three states: True, False and Nothing. Code that tests PayType must treat
+    ''' Nothing separately and not as False.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayType", DbType:="Bit")>  _
+    Public Property PayType() As Nullable(Of Boolean)
+        Get
+            Return Me._PayType
+        End Get
+        Set
+            If (Me._PayType.Equals(value) = false) Then
+                Me.OnPayTypeChanging(value)
+                Me.SendPropertyChanging
+                Me._PayType = value
+                Me.SendPropertyChanged("PayType")
+                Me.OnPayTypeChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="idLocal", Storage:="_IdLocal", DbType:="BigInt")>  _
+    Public Property IdLocal() As Nullable(Of Long)
+        Get
+            Return Me._IdLocal
+        End Get
+        Set
+            If (Me._IdLocal.Equals(value) = false) Then
+                Me.OnIdLocalChanging(value)
+                Me.SendPropertyChanging
+                Me._IdLocal = value
+                Me.SendPropertyChanged("IdLocal")
+                Me.OnIdLocalChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="idOtherLocal", Storage:="_IdOtherLocal", DbType:="BigInt")>  _
+    Public Property IdOtherLocal() As Nullable(Of Long)
+        Get
+            Return Me._IdOtherLocal
+        End Get
+        Set
+            If (Me._IdOtherLocal.Equals(value) = false) Then
+                Me.OnIdOtherLocalChanging(value)
+                Me.SendPropertyChanging
+                Me._IdOtherLocal = value
+                Me.SendPropertyChanged("IdOtherLocal")
+                Me.OnIdOtherLocalChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EFlagInfo", DbType:="Int")>  _
+    Public Property EFlagInfo() As Nullable(Of Integer)
+        Get
+            Return Me._EFlagInfo
+        End Get
+        Set
+            If (Me._EFlagInfo.Equals(value) = false) Then
+                Me.OnEFlagInfoChanging(value)
+                Me.SendPropertyChanging
+                Me._EFlagInfo = value
+                Me.SendPropertyChanged("EFlagInfo")
+                Me.OnEFlagInfoChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PTFlagInfo", DbType:="Int")>  _
+    Public Property PTFlagInfo() As Nullable(Of Integer)
+        Get
+            Return Me._PTFlagInfo
+        End Get
+        Set
+            If (Me._PTFlagInfo.Equals(value) = false) Then
+                Me.OnPTFlagInfoChanging(value)
+                Me.SendPropertyChanging
+                Me._PTFlagInfo = value
+                Me.SendPropertyChanged("PTFlagInfo")
+                Me.OnPTFlagInfoChanged
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' Reading or assigning here changes only the referenced entity held in the EntityRef. Loading
+    ''' goes through the DataContext that tracks this record.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.Association(Name:="CheckID", Storage:="_Main_CheckRegister", ThisKey:="PostID,PostID,PostID", OtherKey:="Id,Id,Id", IsForeignKey:=true)>  _
+    Public Property Main_CheckRegister() As Main_CheckRegister
+        Get
+            Return Me._Main_CheckRegister.Entity
+        End Get
+        Set
+            Me._Main_CheckRegister.Entity = value
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.Association(Name:="DeptID", Storage:="_Main_Departments", ThisKey:="DeptID,DeptID,DeptID", OtherKey:="Id,Id,Id", IsForeignKey:=true)>  _
+    Public Property Main_Departments() As Main_Departments
+        Get
+            Return Me._Main_Departments.Entity
+        End Get
+        Set
+            Me._Main_Departments.Entity = value
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.Association(Name:="DescriptionID", Storage:="_PR_Descriptions", ThisKey:="IdDescription,IdDescription,IdDescription,IdDescription,IdDescription,IdDescription,IdDescription,IdDescription,IdDescription", OtherKey:="Id,Id,Id,Id,Id,Id,Id,Id,Id", IsForeignKey:=true)>  _
+    Public Property PR_Descriptions() As PR_Descriptions
+        Get
+            Return Me._PR_Descriptions.Entity
+        End Get
+        Set
+            Me._PR_Descriptions.Entity = value
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.Association(Name:="LocalID", Storage:="_PR_LocalityCode", ThisKey:="IdLocal,IdLocal,IdLocal", OtherKey:="Id,Id,Id", IsForeignKey:=true)>  _
+    Public Property PR_LocalityCode() As PR_LocalityCode
+        Get
+            Return Me._PR_LocalityCode.Entity
+        End Get
+        Set
+            Me._PR_LocalityCode.Entity = value
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' This is a second link to the same locality table, keyed by IdOtherLocal, alongside
+    ''' PR_LocalityCode, which is keyed by IdLocal. The two can point at different rows or the same
+    ''' row.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.Association(Storage:="_OtherLocalID", ThisKey:="IdOtherLocal,IdOtherLocal", OtherKey:="Id,Id", IsForeignKey:=true)>  _
+    Public Property OtherLocalID() As PR_LocalityCode
+        Get
+            Return Me._OtherLocalID.Entity
+        End Get
+        Set
+            Me._OtherLocalID.Entity = value
+        End Set
+    End Property
+    
+    Public Event PropertyChanging As PropertyChangingEventHandler Implements System.ComponentModel.INotifyPropertyChanging.PropertyChanging
+    
+    Public Event PropertyChanged As PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+    
+    ''' <summary>
+    ''' Overridable so a derived type can add to notification. An override that skips the event also
+    ''' stops change tracking from recording the record's original values.
+    ''' </summary>
+    Protected Overridable Sub SendPropertyChanging()
+        RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+    End Sub
+    
+    ''' <summary>
+    ''' A new args object is made for each call because it carries the property name, unlike the
+    ''' shared changing args.
+    ''' </summary>
+    Protected Overridable Sub SendPropertyChanged(ByVal propertyName As [String])
+        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+    End Sub
+    
+End Class

@@ -1,0 +1,223 @@
+<Global.System.Data.Linq.Mapping.TableAttribute()>  _
+Partial Public Class PR_StateTaxInfo
+	Implements System.ComponentModel.INotifyPropertyChanging, System.ComponentModel.INotifyPropertyChanged
+	
+	''' <summary>
+	''' As in the rate record, one nameless args object is reused for every changing event.
+	''' </summary>
+	Private Shared emptyChangingEventArgs As System.ComponentModel.PropertyChangingEventArgs = New System.ComponentModel.PropertyChangingEventArgs(String.Empty)
+	
+	Private _State As String
+	
+	Private _TaxID As Global.System.Nullable(Of Long)
+	
+	Private _Id As Long
+	
+	Private _Description As String
+	
+	Private _CreateDate As Global.System.Nullable(Of Date)
+	
+	Private _ChangedDate As Global.System.Nullable(Of Date)
+	
+	Private _PR_Descriptions As Global.System.Data.Linq.EntityRef(Of PR_Descriptions)
+	
+	#Region "Extensibility Method Definitions"
+	Partial Private Sub OnLoaded()
+	End Sub
+	
+	Partial Private Sub OnValidate(ByVal action As System.Data.Linq.ChangeAction)
+	End Sub
+	
+	Partial Private Sub OnCreated()
+	End Sub
+	
+	Partial Private Sub OnStateChanging(ByVal value As String)
+	End Sub
+	
+	Partial Private Sub OnStateChanged()
+	End Sub
+	
+	Partial Private Sub OnTaxIDChanging(ByVal value As Global.System.Nullable(Of Long))
+	End Sub
+	
+	Partial Private Sub OnTaxIDChanged()
+	End Sub
+	
+	Partial Private Sub OnIdChanging(ByVal value As Long)
+	End Sub
+	
+	Partial Private Sub OnIdChanged()
+	End Sub
+	
+	Partial Private Sub OnDescriptionChanging(ByVal value As String)
+	End Sub
+	
+	Partial Private Sub OnDescriptionChanged()
+	End Sub
+	
+	Partial Private Sub OnCreateDateChanging(ByVal value As Global.System.Nullable(Of Date))
+	End Sub
+	
+	Partial Private Sub OnCreateDateChanged()
+	End Sub
+	
+	Partial Private Sub OnChangedDateChanging(ByVal value As Global.System.Nullable(Of Date))
+	End Sub
+	
+	Partial Private Sub OnChangedDateChanged()
+	End Sub
+	#End Region
+	
+	Public Sub New()
+		MyBase.New
+		' EntityRef is a structure; this gives its default value, which holds no description until
+		' one is assigned or loaded.
+		Me._PR_Descriptions = CType(Nothing,Global.System.Data.Linq.EntityRef(Of PR_Descriptions))
+		Me.OnCreated
+	End Sub
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_State", DbType:="NVarChar(2)")>  _
+	Public Property State() As String
+		Get
+			Return Me._State
+		End Get
+		Set
+			If (String.Equals(Me._State, value) = false) Then
+				Me.OnStateChanging(value)
+				Me.SendPropertyChanging
+				Me._State = value
+				Me.SendPropertyChanged("State")
+				Me.OnStateChanged
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_TaxID", DbType:="BigInt")>  _
+	Public Property TaxID() As Global.System.Nullable(Of Long)
+		Get
+			Return Me._TaxID
+		End Get
+		Set
+			' Setting TaxID changes only the key; the linked description object is left as it was.
+			If (Me._TaxID.Equals(value) = false) Then
+				Me.OnTaxIDChanging(value)
+				Me.SendPropertyChanging
+				Me._TaxID = value
+				Me.SendPropertyChanged("TaxID")
+				Me.OnTaxIDChanged
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true)>  _
+	Public Property Id() As Long
+		Get
+			Return Me._Id
+		End Get
+		Set
+			If ((Me._Id = value)  _
+						= false) Then
+				Me.OnIdChanging(value)
+				Me.SendPropertyChanging
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+				Me.OnIdChanged
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Description", DbType:="NVarChar(50)")>  _
+	Public Property Description() As String
+		Get
+			Return Me._Description
+		End Get
+		Set
+			If (String.Equals(Me._Description, value) = false) Then
+				Me.OnDescriptionChanging(value)
+				Me.SendPropertyChanging
+				Me._Description = value
+				Me.SendPropertyChanged("Description")
+				Me.OnDescriptionChanged
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CreateDate", DbType:="DateTime")>  _
+	Public Property CreateDate() As Global.System.Nullable(Of Date)
+		Get
+			Return Me._CreateDate
+		End Get
+		Set
+			If (Me._CreateDate.Equals(value) = false) Then
+				Me.OnCreateDateChanging(value)
+				Me.SendPropertyChanging
+				Me._CreateDate = value
+				Me.SendPropertyChanged("CreateDate")
+				Me.OnCreateDateChanged
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ChangedDate", DbType:="DateTime")>  _
+	Public Property ChangedDate() As Global.System.Nullable(Of Date)
+		Get
+			Return Me._ChangedDate
+		End Get
+		Set
+			If (Me._ChangedDate.Equals(value) = false) Then
+				Me.OnChangedDateChanging(value)
+				Me.SendPropertyChanging
+				Me._ChangedDate = value
+				Me.SendPropertyChanged("ChangedDate")
+				Me.OnChangedDateChanged
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="TypeID", Storage:="_PR_Descriptions", ThisKey:="TaxID,TaxID", OtherKey:="Id,Id", IsForeignKey:=true)>  _
+	Public Property PR_Descriptions() As PR_Descriptions
+		Get
+			' With deferred loading on, the first read of Entity may run a query for the linked
+			' description.
+			Return Me._PR_Descriptions.Entity
+		End Get
+		Set
+			Dim previousValue As PR_Descriptions = Me._PR_Descriptions.Entity
+			' The check is by reference: assigning the instance that is already linked does
+			' nothing.
+			If ((previousValue Is value)  _
+						= false) Then
+				If (Not (previousValue) Is Nothing) Then
+					' The link is cleared before Remove, so a call back into this setter from the
+					' other side finds nothing linked and stops at the check above.
+					Me._PR_Descriptions.Entity = Nothing
+					previousValue.PR_StateTaxInfo.Remove(Me)
+				End If
+				' Entity is set before Add for the same reason: a call back during Add sees the
+				' value already in place.
+				Me._PR_Descriptions.Entity = value
+				If (Not (value) Is Nothing) Then
+					value.PR_StateTaxInfo.Add(Me)
+					' The key follows the linked row: a description with Id 7 sets TaxID to 7, and
+					' clearing the link sets TaxID to Nothing. The field is written directly, so
+					' the TaxID hooks and events do not run.
+					Me._TaxID = value.Id
+				Else
+					Me._TaxID = CType(Nothing,Global.System.Nullable(Of Long))
+				End If
+			End If
+		End Set
+	End Property
+	
+	Public Event PropertyChanging As System.ComponentModel.PropertyChangingEventHandler Implements System.ComponentModel.INotifyPropertyChanging.PropertyChanging
+	
+	Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+	
+	Protected Overridable Sub SendPropertyChanging()
+		RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+	End Sub
+	
+	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
+		RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+	End Sub
+End Class

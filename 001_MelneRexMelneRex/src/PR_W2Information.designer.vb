@@ -1,0 +1,1025 @@
+<Global.System.Data.Linq.Mapping.TableAttribute()>  _
+Public Class PR_W2Information
+    Implements System.ComponentModel.INotifyPropertyChanging, System.ComponentModel.INotifyPropertyChanged
+	
+	Private Shared emptyChangingEventArgs As Global.System.ComponentModel.PropertyChangingEventArgs
+	
+	Private _Year As Global.System.Nullable(Of Integer)
+	
+	Private _EmpID As Global.System.Nullable(Of Long)
+	
+	Private _Id As Long
+	
+	Private _ChangedDate As Global.System.Nullable(Of Date)
+	
+	Private _FieldVoid As Global.System.Nullable(Of Boolean)
+	
+	Private _Field1 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field2 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field3 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field4 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field5 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field6 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field7 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field8 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field9 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field10 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field11 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field12_1 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field12_2 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field12_3 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field12_4 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field13_1 As Global.System.Nullable(Of Boolean)
+	
+	Private _Field13_2 As Global.System.Nullable(Of Boolean)
+	
+	Private _Field13_3 As Global.System.Nullable(Of Boolean)
+	
+	Private _Field14_1 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field14_2 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field14_3 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field14_4 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field15_1 As String
+	
+	Private _Field15_2 As String
+	
+	Private _Field16_1 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field16_2 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field17_1 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field17_2 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field18_1 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field18_2 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field19_1 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field19_2 As Global.System.Nullable(Of Decimal)
+	
+	Private _Field20_1 As String
+	
+	Private _Field20_2 As String
+	
+	Private _CreateDate As Global.System.Nullable(Of Date)
+	
+	Private _Field12_1Code As String
+	
+	Private _Field12_2Code As String
+	
+	Private _Field12_3Code As String
+	
+	Private _Field12_4Code As String
+	
+	Private _Field14_1Code As String
+	
+	Private _Field14_2Code As String
+	
+	Private _Field14_3Code As String
+	
+	Private _Field14_4Code As String
+	
+	Private _AUXW2 As Global.System.Nullable(Of Boolean)
+	
+	Private _Field14b_1Code As String
+	
+	Private _Field14b_2Code As String
+	
+	Private _PR_EmployeeInfo As Global.System.Data.Linq.EntityRef(Of PR_EmployeeInfo)
+	
+	Public Event PropertyChanging As Global.System.ComponentModel.PropertyChangingEventHandler Implements Global.System.ComponentModel.INotifyPropertyChanging.PropertyChanging
+	
+	Public Event PropertyChanged As Global.System.ComponentModel.PropertyChangedEventHandler Implements Global.System.ComponentModel.INotifyPropertyChanged.PropertyChanged
+	
+	Shared Sub New()
+		PR_W2Information.emptyChangingEventArgs = New Global.System.ComponentModel.PropertyChangingEventArgs(String.Empty)
+	End Sub
+	
+	Public Sub New()
+		
+		MyBase.New
+		
+	End Sub
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Year", DbType:="Int")>  _
+	Public Property Year() As Global.System.Nullable(Of Integer)
+		Get
+			Return Me._Year
+		End Get		
+		Set
+			
+			If (Me._Year.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Year = value
+				Me.SendPropertyChanged("Year")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EmpID", DbType:="BigInt")>  _
+	Public Property EmpID() As Global.System.Nullable(Of Long)
+		Get
+			Return Me._EmpID
+		End Get		
+		Set
+			
+			If (Me._EmpID.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._EmpID = value
+				Me.SendPropertyChanged("EmpID")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true)>  _
+	Public Property Id() As Long
+		Get
+			Return Me._Id
+		End Get		
+		Set
+			
+			If ((Me._Id = value)  _
+						= false) Then 
+				Me.SendPropertyChanging
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ChangedDate", DbType:="DateTime")>  _
+	Public Property ChangedDate() As Global.System.Nullable(Of Date)
+		Get
+			Return Me._ChangedDate
+		End Get		
+		Set
+			
+			If (Me._ChangedDate.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._ChangedDate = value
+				Me.SendPropertyChanged("ChangedDate")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_FieldVoid", DbType:="Bit")>  _
+	Public Property FieldVoid() As Global.System.Nullable(Of Boolean)
+		Get
+			Return Me._FieldVoid
+		End Get		
+		Set
+			
+			If (Me._FieldVoid.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._FieldVoid = value
+				Me.SendPropertyChanged("FieldVoid")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field1", DbType:="Decimal(18,2)")>  _
+	Public Property Field1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field1
+		End Get		
+		Set
+			
+			If (Me._Field1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field1 = value
+				Me.SendPropertyChanged("Field1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field2", DbType:="Decimal(18,2)")>  _
+	Public Property Field2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field2
+		End Get		
+		Set
+			
+			If (Me._Field2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field2 = value
+				Me.SendPropertyChanged("Field2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field3", DbType:="Decimal(18,2)")>  _
+	Public Property Field3() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field3
+		End Get		
+		Set
+			
+			If (Me._Field3.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field3 = value
+				Me.SendPropertyChanged("Field3")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field4", DbType:="Decimal(18,2)")>  _
+	Public Property Field4() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field4
+		End Get		
+		Set
+			
+			If (Me._Field4.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field4 = value
+				Me.SendPropertyChanged("Field4")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field5", DbType:="Decimal(18,2)")>  _
+	Public Property Field5() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field5
+		End Get		
+		Set
+			
+			If (Me._Field5.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field5 = value
+				Me.SendPropertyChanged("Field5")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field6", DbType:="Decimal(18,2)")>  _
+	Public Property Field6() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field6
+		End Get		
+		Set
+			
+			If (Me._Field6.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field6 = value
+				Me.SendPropertyChanged("Field6")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field7", DbType:="Decimal(18,2)")>  _
+	Public Property Field7() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field7
+		End Get		
+		Set
+			
+			If (Me._Field7.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field7 = value
+				Me.SendPropertyChanged("Field7")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field8", DbType:="Decimal(18,2)")>  _
+	Public Property Field8() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field8
+		End Get		
+		Set
+			
+			If (Me._Field8.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field8 = value
+				Me.SendPropertyChanged("Field8")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field9", DbType:="Decimal(18,2)")>  _
+	Public Property Field9() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field9
+		End Get		
+		Set
+			
+			If (Me._Field9.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field9 = value
+				Me.SendPropertyChanged("Field9")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field10", DbType:="Decimal(18,2)")>  _
+	Public Property Field10() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field10
+		End Get		
+		Set
+			
+			If (Me._Field10.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field10 = value
+				Me.SendPropertyChanged("Field10")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field11", DbType:="Decimal(18,2)")>  _
+	Public Property Field11() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field11
+		End Get		
+		Set
+			
+			If (Me._Field11.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field11 = value
+				Me.SendPropertyChanged("Field11")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_1", DbType:="Decimal(18,2)")>  _
+	Public Property Field12_1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field12_1
+		End Get		
+		Set
+			
+			If (Me._Field12_1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_1 = value
+				Me.SendPropertyChanged("Field12_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_2", DbType:="Decimal(18,2)")>  _
+	Public Property Field12_2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field12_2
+		End Get		
+		Set
+			
+			If (Me._Field12_2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_2 = value
+				Me.SendPropertyChanged("Field12_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_3", DbType:="Decimal(18,2)")>  _
+	Public Property Field12_3() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field12_3
+		End Get		
+		Set
+			
+			If (Me._Field12_3.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_3 = value
+				Me.SendPropertyChanged("Field12_3")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_4", DbType:="Decimal(18,2)")>  _
+	Public Property Field12_4() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field12_4
+		End Get		
+		Set
+			
+			If (Me._Field12_4.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_4 = value
+				Me.SendPropertyChanged("Field12_4")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field13_1", DbType:="Bit")>  _
+	Public Property Field13_1() As Global.System.Nullable(Of Boolean)
+		Get
+			Return Me._Field13_1
+		End Get		
+		Set
+			
+			If (Me._Field13_1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field13_1 = value
+				Me.SendPropertyChanged("Field13_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field13_2", DbType:="Bit")>  _
+	Public Property Field13_2() As Global.System.Nullable(Of Boolean)
+		Get
+			Return Me._Field13_2
+		End Get		
+		Set
+			
+			If (Me._Field13_2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field13_2 = value
+				Me.SendPropertyChanged("Field13_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field13_3", DbType:="Bit")>  _
+	Public Property Field13_3() As Global.System.Nullable(Of Boolean)
+		Get
+			Return Me._Field13_3
+		End Get		
+		Set
+			
+			If (Me._Field13_3.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field13_3 = value
+				Me.SendPropertyChanged("Field13_3")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_1", DbType:="Decimal(18,2)")>  _
+	Public Property Field14_1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field14_1
+		End Get		
+		Set
+			
+			If (Me._Field14_1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_1 = value
+				Me.SendPropertyChanged("Field14_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_2", DbType:="Decimal(18,2)")>  _
+	Public Property Field14_2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field14_2
+		End Get		
+		Set
+			
+			If (Me._Field14_2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_2 = value
+				Me.SendPropertyChanged("Field14_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_3", DbType:="Decimal(18,2)")>  _
+	Public Property Field14_3() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field14_3
+		End Get		
+		Set
+			
+			If (Me._Field14_3.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_3 = value
+				Me.SendPropertyChanged("Field14_3")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_4", DbType:="Decimal(18,2)")>  _
+	Public Property Field14_4() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field14_4
+		End Get		
+		Set
+			
+			If (Me._Field14_4.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_4 = value
+				Me.SendPropertyChanged("Field14_4")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field15_1", DbType:="NVarChar(2)")>  _
+	Public Property Field15_1() As String
+		Get
+			Return Me._Field15_1
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field15_1, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field15_1 = value
+				Me.SendPropertyChanged("Field15_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field15_2", DbType:="NVarChar(2)")>  _
+	Public Property Field15_2() As String
+		Get
+			Return Me._Field15_2
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field15_2, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field15_2 = value
+				Me.SendPropertyChanged("Field15_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field16_1", DbType:="Decimal(18,2)")>  _
+	Public Property Field16_1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field16_1
+		End Get		
+		Set
+			
+			If (Me._Field16_1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field16_1 = value
+				Me.SendPropertyChanged("Field16_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field16_2", DbType:="Decimal(18,2)")>  _
+	Public Property Field16_2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field16_2
+		End Get		
+		Set
+			
+			If (Me._Field16_2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field16_2 = value
+				Me.SendPropertyChanged("Field16_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field17_1", DbType:="Decimal(18,2)")>  _
+	Public Property Field17_1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field17_1
+		End Get		
+		Set
+			
+			If (Me._Field17_1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field17_1 = value
+				Me.SendPropertyChanged("Field17_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field17_2", DbType:="Decimal(18,2)")>  _
+	Public Property Field17_2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field17_2
+		End Get		
+		Set
+			
+			If (Me._Field17_2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field17_2 = value
+				Me.SendPropertyChanged("Field17_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field18_1", DbType:="Decimal(18,2)")>  _
+	Public Property Field18_1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field18_1
+		End Get		
+		Set
+			
+			If (Me._Field18_1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field18_1 = value
+				Me.SendPropertyChanged("Field18_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field18_2", DbType:="Decimal(18,2)")>  _
+	Public Property Field18_2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field18_2
+		End Get		
+		Set
+			
+			If (Me._Field18_2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field18_2 = value
+				Me.SendPropertyChanged("Field18_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field19_1", DbType:="Decimal(18,2)")>  _
+	Public Property Field19_1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field19_1
+		End Get		
+		Set
+			
+			If (Me._Field19_1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field19_1 = value
+				Me.SendPropertyChanged("Field19_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field19_2", DbType:="Decimal(18,2)")>  _
+	Public Property Field19_2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._Field19_2
+		End Get		
+		Set
+			
+			If (Me._Field19_2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field19_2 = value
+				Me.SendPropertyChanged("Field19_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field20_1", DbType:="NVarChar(20)")>  _
+	Public Property Field20_1() As String
+		Get
+			Return Me._Field20_1
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field20_1, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field20_1 = value
+				Me.SendPropertyChanged("Field20_1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field20_2", DbType:="NVarChar(20)")>  _
+	Public Property Field20_2() As String
+		Get
+			Return Me._Field20_2
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field20_2, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field20_2 = value
+				Me.SendPropertyChanged("Field20_2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CreateDate", DbType:="DateTime")>  _
+	Public Property CreateDate() As Global.System.Nullable(Of Date)
+		Get
+			Return Me._CreateDate
+		End Get		
+		Set
+			
+			If (Me._CreateDate.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._CreateDate = value
+				Me.SendPropertyChanged("CreateDate")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_1Code", DbType:="NVarChar(2)")>  _
+	Public Property Field12_1Code() As String
+		Get
+			Return Me._Field12_1Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field12_1Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_1Code = value
+				Me.SendPropertyChanged("Field12_1Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_2Code", DbType:="NVarChar(2)")>  _
+	Public Property Field12_2Code() As String
+		Get
+			Return Me._Field12_2Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field12_2Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_2Code = value
+				Me.SendPropertyChanged("Field12_2Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_3Code", DbType:="NVarChar(2)")>  _
+	Public Property Field12_3Code() As String
+		Get
+			Return Me._Field12_3Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field12_3Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_3Code = value
+				Me.SendPropertyChanged("Field12_3Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field12_4Code", DbType:="NVarChar(2)")>  _
+	Public Property Field12_4Code() As String
+		Get
+			Return Me._Field12_4Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field12_4Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field12_4Code = value
+				Me.SendPropertyChanged("Field12_4Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_1Code", DbType:="NVarChar(12)")>  _
+	Public Property Field14_1Code() As String
+		Get
+			Return Me._Field14_1Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field14_1Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_1Code = value
+				Me.SendPropertyChanged("Field14_1Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_2Code", DbType:="NVarChar(12)")>  _
+	Public Property Field14_2Code() As String
+		Get
+			Return Me._Field14_2Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field14_2Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_2Code = value
+				Me.SendPropertyChanged("Field14_2Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_3Code", DbType:="NVarChar(12)")>  _
+	Public Property Field14_3Code() As String
+		Get
+			Return Me._Field14_3Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field14_3Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_3Code = value
+				Me.SendPropertyChanged("Field14_3Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14_4Code", DbType:="NVarChar(12)")>  _
+	Public Property Field14_4Code() As String
+		Get
+			Return Me._Field14_4Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field14_4Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14_4Code = value
+				Me.SendPropertyChanged("Field14_4Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_AUXW2", DbType:="Bit")>  _
+	Public Property AUXW2() As Global.System.Nullable(Of Boolean)
+		Get
+			Return Me._AUXW2
+		End Get		
+		Set
+			
+			If (Me._AUXW2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._AUXW2 = value
+				Me.SendPropertyChanged("AUXW2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14b_1Code", DbType:="NVarChar(5) NOT NULL", CanBeNull:=false)>  _
+	Public Property Field14b_1Code() As String
+		Get
+			Return Me._Field14b_1Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field14b_1Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14b_1Code = value
+				Me.SendPropertyChanged("Field14b_1Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Field14b_2Code", DbType:="NVarChar(5) NOT NULL", CanBeNull:=false)>  _
+	Public Property Field14b_2Code() As String
+		Get
+			Return Me._Field14b_2Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._Field14b_2Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._Field14b_2Code = value
+				Me.SendPropertyChanged("Field14b_2Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="EmployeeID", Storage:="_PR_EmployeeInfo", ThisKey:="EmpID,EmpID,EmpID,EmpID", OtherKey:="Id,Id,Id,Id", IsForeignKey:=true)>  _
+	Public Property PR_EmployeeInfo() As PR_EmployeeInfo
+		Get
+			Return Me._PR_EmployeeInfo.Entity
+		End Get		
+		Set
+			Dim newValue As PR_EmployeeInfo = value
+			Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
+			If ((previousValue Is newValue)  _
+						= false) Then
+				If (Not (previousValue) Is Nothing) Then
+					Me._PR_EmployeeInfo.Entity = Nothing
+					previousValue.PR_W2Information = Nothing
+				End If
+				Me._PR_EmployeeInfo.Entity = newValue
+				If (Not (newValue) Is Nothing) Then
+					newValue.PR_W2Information = Me
+				End If
+			End If
+			
+		End Set
+		
+	End Property
+	
+	Protected Overridable Sub SendPropertyChanging()
+		RaiseEvent PropertyChanging(Me, PR_W2Information.emptyChangingEventArgs)
+	End Sub
+	
+	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
+		RaiseEvent PropertyChanged(Me, New Global.System.ComponentModel.PropertyChangedEventArgs(propertyName))
+	End Sub
+	
+End Class

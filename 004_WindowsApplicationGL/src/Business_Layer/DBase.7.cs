@@ -1,0 +1,209 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Data;
+using System.Data.Sql;
+using System.Data.SqlClient;
+using System.Data.Linq.Mapping;
+using System.Windows.Forms;
+using System.Linq.Expressions;
+using System.Data.Linq;
+
+namespace WindowsApplication_GL.Business_Layer
+{
+    partial class DBase
+    {
+        /// <summary>
+        /// Loads opening balances for accounts whose beginning year falls in the range, with both
+        /// ends included. For example, 2020 to 2022 covers three years.
+        /// </summary>
+        public List<GLMasterConsolidateTable> readGLMasterConsolidate(int startYear, int endYear, string strMasterConn)
+        {
+
+            List<MainDepartmentsTable> departments = readMainDepartments(strMasterConn);
+            // The department list is adjusted before counting, so the Count test below sees the
+            // adjusted list, not the raw database list.
+            departments = deptSpecialCase(departments);
+            List<GLMasterConsolidateTable> retVal = new List<GLMasterConsolidateTable>();
+            // With no departments the query below returns the same rows with no department label,
+            // in no set order, since it has no OrderBy.
+            if (departments.Count > 0)
+            {
+                try
+                {
+                    dbMyDB = new MyDatabaseContext(strMasterConn);
+                    dbMyDB.Connection.Open();
+                    {
+                        retVal = dbMyDB.GL_Master
+                                        .Join(
+                                            dbMyDB.GL_ChartOfAccounts,
+                                            master => master.IdChartOfAccounts,
+                                            coa => (long?)coa.Id,
+                                        (master, coa) => new
+                                        {
+                                            master = master,
+                                            coa = coa
+                                        })
+                                        .Where(h => h.master.BeginningYear >= startYear &&
+                                                     h.master.BeginningYear <= endYear)
+                                        .OrderBy(h => h.coa.AccountNumber)
+                                        .Select(h => new GLMasterConsolidateTable
+                                        {
+                                            id = h.master.Id,
+                                            accountNumber = float.Parse(h.coa.AccountNumber.ToString("0.##")),
+                                            beginningYear = (int)h.master.BeginningYear,
+                                            idChartOfAccounts = (long)h.master.IdChartOfAccounts,
+                                            idDepartment = h.master.IdDepartment == null ? 0 : (long)h.master.IdDepartment,
+                                            deptIdStr = getDept(h.master.IdDepartment, departments),
+                                            openingBalance = (decimal)h.master.OpeningBalance
+                                        })
+                                        .ToList();
+                    }
+                }
+                catch (Exception e)
+                {
+                    // On failure the error is shown and an empty list is returned, so callers
+                    // cannot tell an error from a range with no rows.
+                    MessageBox.Show(e.Message, "readGLMasterConsolidate");
+                }
+                finally
+                {
+                    // dbMyDB is assigned before Open, so it is set when this runs even if Open
+                    // throws. A failure inside the constructor would leave the earlier context
+                    // here, or null on first use.
+                    dbMyDB.Connection.Close();
+                }
+            }
+            else
+            {
+                try
+                {
+                    dbMyDB = new MyDatabaseContext(strMasterConn);
+                    dbMyDB.Connection.Open();
+                    {
+                        retVal = dbMyDB.GL_Master
+                                        .Join(
+                                            dbMyDB.GL_ChartOfAccounts,
+                                            master => master.IdChartOfAccounts,
+                                            coa => (long?)coa.Id,
+                                        (master, coa) => new
+                                        {
+                                            master = master,
+                                            coa = coa
+                                        })
+                                        .Where(h => h.master.BeginningYear >= startYear &&
+                                                     h.master.BeginningYear <= endYear)
+                                        .Select(h => new GLMasterConsolidateTable
+                                        {
+                                            id = h.master.Id,
+                                            accountNumber = float.Parse(h.coa.AccountNumber.ToString("0.##")),
+                                            beginningYear = (int)h.master.BeginningYear,
+                                            idChartOfAccounts = (long)h.master.IdChartOfAccounts,
+                                            idDepartment = h.master.IdDepartment == null ? 0 : (long)h.master.IdDepartment,
+                                            openingBalance = (decimal)h.master.OpeningBalance
+                                        })
+                                        .ToList();
+                    }
+                }
+                catch (Exception e)
+                {
+                    MessageBox.Show(e.Message, "readGLMasterConsolidate1");
+                }
+                finally
+                {
+                    dbMyDB.Connection.Close();
+                }
+            }
+
+            return retVal;
+        }
+
+        private string accountNumber(float acctNum)
+        {
+            return acctNum.ToString();
+        }
+
+        private long GetIdDept(long? id)
+        {
+            long retVal = id == null ? 0 : id.Value;
+
+            // Department id 1 is reported as 0, the same as a missing department, so both land in
+            // one group on the report.
+            if (retVal == 1)
+                retVal = 0;
+            return retVal;
+
+        }
+
+        public List<ReportData> readGLReport(ReportOptions options)
+        {
+            List<ReportData> retVal = null;
+            GLController glController = new GLController();
+           // startDate and endDate must both have values; .Value throws here, outside the try
+           // block, so no message box is shown.
+           List<LedgerTable> ledger = glController.populateLedger(options.startDate.Value, options.endDate.Value);
+            vendors = readMainVendors();
+            depts = readMainDepartments();
+
+            try
+            {
+                dbMyDB = new MyDatabaseContext(strConnString);
+                dbMyDB.Connection.Open();
+                {
+                    // ledger is an in-memory list, so this join and everything after it run in
+                    // memory and pull in all rows of GL_LedgerDetails and GL_ChartOfAccounts, not
+                    // just the ones matching the filter.
+                    retVal = ledger
+                            .Join(
+                                dbMyDB.GL_LedgerDetails,
+                                lHead => lHead.id,
+                                lDet => lDet.IdLedger,
+                                (lHead, lDet) => new { Header = lHead, Detail = lDet })
+                            .Join(
+                                dbMyDB.GL_ChartOfAccounts,
+                                d => d.Detail.IdChartOfAccount,
+                                chart => chart.Id,
+                                (d, chart) => new
+                                {
+                                    Data = d,
+                                    GL_ChartOfAccount = chart
+                                })
+                            .Where(d => d.Data.Header.beginningYear >= options.startYear && d.Data.Header.beginningYear <= options.endYear
+                                    && d.Data.Header.postingDate >= options.startDate && d.Data.Header.postingDate <= options.endDate)
+                            .OrderBy(d => d.Data.Detail.DebitAmount)
+                            .Select(d => new ReportData()
+                            {
+                                bookCode = "GL",
+                                code = d.Data.Detail.IdChartOfAccount.ToString(),
+                                number = accountNumber(float.Parse(d.GL_ChartOfAccount.AccountNumber.ToString())),
+                                tranDate = d.Data.Header.postingDate,
+                                source1 = d.Data.Header.source,
+                                source2 = d.Data.Detail.Remarks,
+                                sourceNumber = d.Data.Header.sourceNumber,
+                                name = d.GL_ChartOfAccount.AccountName,
+                                department = GetIdDept(d.Data.Detail.IdDepartment),
+                                debit = d.Data.Detail.DebitAmount,
+                                credit = d.Data.Detail.CreditAmount,
+                                budget = d.GL_ChartOfAccount.Budget,
+                                depart = getDept(d.Data.Detail.IdDepartment, depts),
+                                
+                            }).ToList();
+                }
+                // This returns inside try; the finally block still closes the connection first.
+                return retVal;
+
+            }
+            catch (Exception e)
+            {
+                MessageBox.Show(e.Message, "readGLReport");
+                // Unlike readGLMasterConsolidate, a failure here returns null, not an empty list.
+                return null;
+            }
+            finally
+            {
+                dbMyDB.Connection.Close();
+            }
+            
+        }
+    }
+}

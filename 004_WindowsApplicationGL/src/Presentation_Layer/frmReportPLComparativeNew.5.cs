@@ -1,0 +1,82 @@
+using System.Linq;
+using System.Windows.Forms;
+using C1.Win.C1FlexGrid;
+using WindowsApplication_GL.Business_Layer;
+using WindowsApplication_GL.Data_Access_Layer;
+using C1.C1Pdf;
+using ameBusinessLayer;
+using C1.Win.C1Command;
+using System.Drawing.Imaging;
+using System.Data.SqlServerCe;
+using static WindowsApplication_GL.Business_Layer.ReportPrintCustomization;
+
+namespace WindowsApplication_GL.Presentation_Layer
+{
+    public partial class frmReportPLComparativeNew : Form
+    {
+        /// <summary>
+        /// Builds the net income row as income minus cost of sales minus operating expenses, done
+        /// separately for each column. For example, a current period with 1000 of income, 400 of
+        /// cost of sales and 250 of expenses gives 350. Empty lists sum to 0, so a missing section
+        /// just drops out of the result.
+        /// </summary>
+        ReportPLComparativeTable setNetOperatingIncomeTotals()
+        {
+            ReportPLComparativeTable report = new ReportPLComparativeTable();
+            // The configured suffix is appended straight onto the label, with no separator added.
+            report.accountName = "NET INCOME" + glSetUp.PLSNetOperIncome;
+            report.accountType = "Income";
+            report.currPeriodAmtStr = formatAmount
+                ((salesOrIncome.Sum( v => v.currPeriodAmtDbl ) -
+                costOfSales.Sum(v => v.currPeriodAmtDbl) -
+                operatingExpense.Sum(v => v.currPeriodAmtDbl)));
+            report.ytdAmtStr = formatAmount
+                ((salesOrIncome.Sum(v => v.ytdAmtDbl) -
+                costOfSales.Sum(v => v.ytdAmtDbl) -
+                operatingExpense.Sum(v => v.ytdAmtDbl)));
+            report.priorYearCurrAmtStr = formatAmount
+                ((salesOrIncome.Sum(v => v.priorYearCurrAmtDbl) -
+                costOfSales.Sum(v => v.priorYearCurrAmtDbl) -
+                operatingExpense.Sum(v => v.priorYearCurrAmtDbl)));
+            report.priorYtdAmtStr = formatAmount
+                ((salesOrIncome.Sum(v => v.priorYtdAmtDbl) -
+                costOfSales.Sum(v => v.priorYtdAmtDbl) -
+                operatingExpense.Sum(v => v.priorYtdAmtDbl)));
+            // The difference columns are the net of each section's own differences. They are not
+            // current minus prior taken from this row.
+            report.currDiffAmtStr = formatAmount
+                ((salesOrIncome.Sum(v => v.currDiffAmtDbl) -
+                costOfSales.Sum(v => v.currDiffAmtDbl) -
+                operatingExpense.Sum(v => v.currDiffAmtDbl)));
+            report.priorYtdDiffAmtStr = formatAmount
+                ((salesOrIncome.Sum(v => v.priorYtdDiffAmtDbl) -
+                costOfSales.Sum(v => v.priorYtdDiffAmtDbl) -
+                operatingExpense.Sum(v => v.priorYtdDiffAmtDbl)));
+            // Percentages are only produced when credit-first is the default. In every other case
+            // the PerStr fields are left null. Each percentage is formed from the same net amount
+            // as its matching amount column, and the current-period difference columns get no
+            // percentage at all.
+            if(glSetUp.creditFirstByDefault)
+            {
+                report.currPeriodPerStr = formatPercentage
+                    ((salesOrIncome.Sum(v => v.currPeriodAmtDbl) -
+                    costOfSales.Sum(v => v.currPeriodAmtDbl) -
+                    operatingExpense.Sum(v => v.currPeriodAmtDbl)));
+                report.priorYearCurrPerStr = formatPercentage
+                    ((salesOrIncome.Sum(v => v.priorYearCurrAmtDbl) -
+                    costOfSales.Sum(v => v.priorYearCurrAmtDbl) -
+                    operatingExpense.Sum(v => v.priorYearCurrAmtDbl)));
+                report.ytdPerStr = formatPercentage
+                    ((salesOrIncome.Sum(v => v.ytdAmtDbl) -
+                    costOfSales.Sum(v => v.ytdAmtDbl) -
+                    operatingExpense.Sum(v => v.ytdAmtDbl)));
+                report.priorYtdPerStr = formatPercentage
+                    ((salesOrIncome.Sum(v => v.priorYtdAmtDbl) -
+                    costOfSales.Sum(v => v.priorYtdAmtDbl) -
+                    operatingExpense.Sum(v => v.priorYtdAmtDbl)));
+            }
+
+            return report;
+        }
+    }
+}

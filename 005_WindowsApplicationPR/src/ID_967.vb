@@ -1,0 +1,9 @@
+''' <summary>
+''' Escape presses ActCancel, which the designer sets to return DialogResult.Cancel.
+''' </summary>
+Class ID_967
+
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+End Class

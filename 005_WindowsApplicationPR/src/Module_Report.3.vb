@@ -1,0 +1,225 @@
+Imports System.Runtime.InteropServices
+Imports C1.C1Pdf
+
+Partial Module Module_Report
+
+    ''' <summary>
+    ''' Pay rows are grouped by compensation rate and printed one line per rate, with grand totals
+    ''' at the end. Both dates are inclusive and parsed with CDate; a string it cannot parse throws
+    ''' and ends in the message box below.
+    ''' </summary>
+    Friend Sub PrintAllCompanyWorkerCompensationReport(ByRef _c1pdf As C1PdfDocument, ByVal strDate1 As String, ByVal strDate2 As String, Optional strDepartment As String = "", Optional blnIncludeTipsWages As Boolean = True)
+
+        Dim intX As Integer = 0
+        Dim intY As Integer = 0
+        Dim _rect As RectangleF = _c1pdf.PageRectangle
+        Dim sf As New StringFormat
+        Dim _linkRect As RectangleF
+        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+
+        Dim intCountEmp As Integer = 0
+        Dim strPayRate As String = String.Empty
+
+        'Tong gio lam
+        Dim sngTotalOTHours As Single = 0
+        Dim sngTotalRegHours As Single = 0
+        Dim sngTotalHours As Single = 0
+
+        'Tong pay
+        Dim sngTotal As Single = 0
+        Dim sngTotalTotal As Single = 0
+        Dim sngTotalCompenPay As Single = 0
+
+        'Pay
+        Dim sngOT As Single = 0
+        Dim sngReg As Single = 0
+
+        'Hours
+        Dim sngOTHours As Single = 0
+        Dim sngRegHours As Single = 0
+        Dim sngHours As Single = 0
+
+        'Total
+        Dim sngTotalPay As Single = 0
+
+        Dim sngCompen As Single = 0
+
+        Try
+
+            _c1pdf.NewPage()
+
+            AddTableHeaderForWorkerCompensationReport(_c1pdf, False)
+
+            sf.LineAlignment = StringAlignment.Center
+            sf.Alignment = StringAlignment.Near
+            _linkRect = New RectangleF(intX, intY, 1000, 25)
+
+            ' Declared as Object, so the loop below is late bound and the fields of objEmp are
+            ' resolved at run time.
+            Dim qryEmployeeList As Object = Nothing
+
+            ' Rows with no rate are grouped under 0. Rates are listed in ascending order, only for
+            ' checks where EmpType is not 3 and WC is set.
+            Dim qryDistinctRate = (From c In db.Main_CheckRegister
+                    Join p In db.PR_PayInformation On c.Id Equals p.PostID
+                    Where CDate(c.CheckDate) >= CDate(strDate1) _
+                            And CDate(c.CheckDate) <= CDate(strDate2) _
+                                And c.PR_EmployeeInfo.EmpType <> 3 And c.PR_EmployeeInfo.WC
+                    Select If(p.WorkCompRate Is Nothing, 0, p.WorkCompRate)).Distinct.OrderBy(Function(f) f)
+
+            'Process child
+            If qryDistinctRate.Count > 0 Then
+
+                For Each objDistinctRate As Nullable(Of Single) In qryDistinctRate
+
+                    ' Each rate moves down 10 points, so rows at 0 through 600 share a page. At
+                    ' 610 a new page starts and the offset goes back to 0.
+                    If intCountEmp > 600 Then
+
+                        _c1pdf.NewPage()
+                        intCountEmp = 0
+
+                    End If
+
+                    'Reset value
+                    sngRegHours = 0
+                    ' The per-rate sums start at zero so one rate's values do not carry into the
+                    ' next. The grand totals are not reset.
+                    sngOT = 0
+                    sngTotal = 0
+                    sngOTHours = 0
+                    sngHours = 0
+                    sngReg = 0
+                    sngTotalPay = 0
+                    sngCompen = 0
+
+
+                    strPayRate = objDistinctRate.Value.ToString
+
+                    If blnIncludeTipsWages = True Then
+
+                        qryEmployeeList = (From payinfo In db.PR_PayInformation Where CDate(payinfo.Main_CheckRegister.CheckDate) >= CDate(strDate1) _
+                                And CDate(payinfo.Main_CheckRegister.CheckDate) <= CDate(strDate2) _
+                                 And payinfo.WorkCompRate.Equals(objDistinctRate.Value) _
+                                Select PayType = payinfo.PayType, PayMethod = payinfo.PayMethod, RegAmount = payinfo.RegAmount, _
+                                                RegHours = payinfo.RegHours, OTAmount = payinfo.OTAmount, OTHours = payinfo.OTHours, _
+                                                DTAmount = payinfo.DTAmount, DTHours = payinfo.DTHours, TotalAmount = payinfo.TotalAmount)
+                    Else
+
+                        ' When tip wages are left out, rows with IdDescription 5 are dropped.
+                        qryEmployeeList = (From payinfo In db.PR_PayInformation Where CDate(payinfo.Main_CheckRegister.CheckDate) >= CDate(strDate1) _
+                                And CDate(payinfo.Main_CheckRegister.CheckDate) <= CDate(strDate2) _
+                                 And payinfo.WorkCompRate.Equals(objDistinctRate.Value) And payinfo.IdDescription <> 5 _
+                                 Select PayType = payinfo.PayType, PayMethod = payinfo.PayMethod, WCRate = payinfo.WorkCompRate, RegAmount = payinfo.RegAmount, _
+                                               RegHours = payinfo.RegHours, OTAmount = payinfo.OTAmount, OTHours = payinfo.OTHours, _
+                                               DTAmount = payinfo.DTAmount, DTHours = payinfo.DTHours, TotalAmount = payinfo.TotalAmount)
+
+                    End If
+
+
+                    'Reg
+                    If Not qryEmployeeList Is Nothing Then
+
+                        For Each objEmp In qryEmployeeList
+
+                            'Paytype
+                            If strPayRate.Length = 0 Then
+
+                                strPayRate = objEmp.PayType.ToString
+
+                            ElseIf strPayRate <> objEmp.PayType.ToString Then
+
+                                'Calc the pays
+                                sngCompen = sngTotalPay * (Val(strPayRate)) / 100
+
+                                ' These group sums go into the grand totals before the reset below
+                                ' clears them.
+                                sngTotalOTHours += sngOTHours
+                                sngTotalRegHours += sngHours
+                                sngTotalHours += sngReg
+                                sngTotalTotal += sngTotalPay
+                                sngTotalCompenPay += sngCompen
+
+                                AddBodyLineForWorkerCompensationReport(_c1pdf, 120 + intCountEmp, fontReportValueSmall, "", sngOTHours.ToString("###0.00"), sngRegHours.ToString("###0.00"), sngHours.ToString("###0.00"), sngOT.ToString("###0.00"), sngReg.ToString("###0.00"), sngTotal.ToString("###0.00"), sngTotalPay.ToString("###0.00"), strPayRate, sngCompen.ToString("###0.00"))
+
+                                'Reset value
+                                sngRegHours = 0
+                                sngOT = 0
+                                sngTotal = 0
+                                sngOTHours = 0
+                                sngHours = 0
+                                sngReg = 0
+                                sngTotalPay = 0
+                                sngCompen = 0
+
+                                strPayRate = objEmp.PayType.ToString
+
+                            End If
+
+                            'Add to reg amount
+                            sngRegHours += objEmp.RegAmount
+                            'Add total hours
+                            sngOT += objEmp.RegHours
+                            sngTotal += objEmp.TotalAmount
+                            'Calc the real reghour
+                            If objEmp.RegAmount Then
+                                If objEmp.OTAmount <> 0 Or objEmp.OTHours <> 0 Or objEmp.PayType Then
+
+                                    sngOTHours += objEmp.OTAmount
+                                    sngHours += objEmp.OTHours
+                                    sngReg += objEmp.DTAmount
+                                    ' OT hours are divided by 1.5 and DT hours by 2. For example,
+                                    ' RegHours 40, OTHours 6 and DTHours 4 add 40 + 4 + 2 = 46.
+                                    sngTotalPay += objEmp.RegHours + (objEmp.OTHours / 1.5) + (objEmp.DTHours / 2)
+
+                                Else
+
+                                    sngOTHours += objEmp.DTAmount
+                                    sngTotalPay += objEmp.RegAmount
+
+                                End If
+
+                            Else
+
+                                'RegOnly
+                                sngOTHours += objEmp.OTAmount
+                                sngTotalPay += objEmp.RegAmount
+
+                            End If
+
+                        Next
+
+                        'Calc the pays
+                        sngCompen = sngTotalPay * (Val(strPayRate)) / 100
+
+                        ' This closes the last group of the rate in the same way as the mid-loop
+                        ' flush.
+                        sngTotalOTHours += sngOTHours
+                        sngTotalRegHours += sngHours
+                        sngTotalHours += sngReg
+                        sngTotalTotal += sngTotalPay
+                        sngTotalCompenPay += sngCompen
+
+                        AddBodyLineForWorkerCompensationReport(_c1pdf, 120 + intCountEmp, fontReportValueSmall, "", sngOTHours.ToString("###0.00"), sngRegHours.ToString("###0.00"), sngHours.ToString("###0.00"), sngOT.ToString("###0.00"), sngReg.ToString("###0.00"), sngTotal.ToString("###0.00"), sngTotalPay.ToString("###0.00"), strPayRate, sngCompen.ToString("###0.00"))
+                    End If
+
+                    ' Lines drawn by the mid-loop flush share this rate's offset.
+                    intCountEmp = intCountEmp + 10
+
+                Next
+
+                'Add total
+                _c1pdf.DrawLine(Pens.Gray, 30, 120 + intCountEmp + 10, 590, 120 + intCountEmp + 10)
+                ' Only every other column gets a grand total. The ones between are left blank.
+                AddBodyLineForWorkerCompensationReport(_c1pdf, 125 + intCountEmp, fontReportValueSmall_Bold, "", sngTotalOTHours.ToString("###0.00"), "", sngTotalRegHours.ToString("###0.00"), "", sngTotalHours.ToString("###0.00"), "", sngTotalTotal.ToString("###0.00"), "", sngTotalCompenPay.ToString("###0.00"))
+
+            End If
+
+        Catch ex As Exception
+            ' Pages already drawn stay in _c1pdf when a failure stops the report.
+            MsgBox("Error on PrintAllCompanyWorkerCompensationReport: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+
+    End Sub
+
+End Module

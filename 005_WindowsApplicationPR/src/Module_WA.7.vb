@@ -1,0 +1,3 @@
+Partial Module Module_WA
+
+End Module

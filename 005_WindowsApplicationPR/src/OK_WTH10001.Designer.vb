@@ -1,0 +1,649 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class OK_WTH10001
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.ActCancel = New C1.Win.C1Input.C1Button()
+        Me.ActPrint = New C1.Win.C1Input.C1Button()
+        Me.C1PdfDocument1 = New C1.C1Pdf.C1PdfDocument()
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
+        Me.TextBox24 = New System.Windows.Forms.TextBox()
+        Me.TextBox10 = New System.Windows.Forms.TextBox()
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox()
+        Me.TextBox8 = New System.Windows.Forms.TextBox()
+        Me.TextBox7 = New System.Windows.Forms.TextBox()
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.TextBox23 = New System.Windows.Forms.TextBox()
+        Me.TextBox22 = New System.Windows.Forms.TextBox()
+        Me.TextBox21 = New System.Windows.Forms.TextBox()
+        Me.TextBox20 = New System.Windows.Forms.TextBox()
+        Me.TextBox19 = New System.Windows.Forms.TextBox()
+        Me.TextBox18 = New System.Windows.Forms.TextBox()
+        Me.TextBox17 = New System.Windows.Forms.TextBox()
+        Me.TextBox16 = New System.Windows.Forms.TextBox()
+        Me.TextBox15 = New System.Windows.Forms.TextBox()
+        Me.TextBox14 = New System.Windows.Forms.TextBox()
+        Me.TextBox13 = New System.Windows.Forms.TextBox()
+        Me.TextBox9 = New System.Windows.Forms.TextBox()
+        Me.TextBox6 = New System.Windows.Forms.TextBox()
+        Me.TextBox5 = New System.Windows.Forms.TextBox()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
+        Me.C1PictureBox1 = New C1.Win.C1Input.C1PictureBox()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.TextBox25 = New System.Windows.Forms.TextBox()
+        Me.TextBox11 = New System.Windows.Forms.TextBox()
+        Me.TextBox12 = New System.Windows.Forms.TextBox()
+        Me.TextBox26 = New System.Windows.Forms.TextBox()
+        Me.TextBox27 = New System.Windows.Forms.TextBox()
+        Me.TextBox28 = New System.Windows.Forms.TextBox()
+        Me.TextBox29 = New System.Windows.Forms.TextBox()
+        Me.TextBox30 = New System.Windows.Forms.TextBox()
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        CType(Me.C1PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ActCancel
+        '
+        Me.ActCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ActCancel.Font = New System.Drawing.Font("MS Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActCancel.Location = New System.Drawing.Point(17, 54)
+        Me.ActCancel.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActCancel.Name = "ActCancel"
+        Me.ActCancel.Size = New System.Drawing.Size(110, 35)
+        Me.ActCancel.TabIndex = 3
+        Me.ActCancel.Text = "画面を閉じる"
+        Me.ActCancel.UseVisualStyleBackColor = True
+        '
+        'ActPrint
+        '
+        Me.ActPrint.Font = New System.Drawing.Font("MS Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActPrint.Location = New System.Drawing.Point(17, 11)
+        Me.ActPrint.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActPrint.Name = "ActPrint"
+        Me.ActPrint.Size = New System.Drawing.Size(110, 35)
+        Me.ActPrint.TabIndex = 0
+        Me.ActPrint.Text = "PDF印刷"
+        Me.ActPrint.UseVisualStyleBackColor = True
+        '
+        'C1PdfDocument1
+        '
+        Me.C1PdfDocument1.RotateAngle = 0!
+        Me.C1PdfDocument1.UseFileCaching = False
+        '
+        'SplitContainer1
+        '
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.Font = New System.Drawing.Font("MS Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SplitContainer1.Location = New System.Drawing.Point(0, 0)
+        Me.SplitContainer1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.SplitContainer1.Name = "SplitContainer1"
+        '
+        'SplitContainer1.Panel1
+        '
+        Me.SplitContainer1.Panel1.AutoScroll = True
+        Me.SplitContainer1.Panel1.BackColor = System.Drawing.SystemColors.Window
+        Me.SplitContainer1.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox26)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox27)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox28)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox29)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox30)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox12)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox11)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox25)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox24)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox10)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.CheckBox3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox8)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox7)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.CheckBox2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.CheckBox1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox23)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox22)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox21)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox20)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox19)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox18)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox17)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox16)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox15)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox14)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox13)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox9)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox6)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox5)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox4)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.C1PictureBox1)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.ActPrint)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.ActCancel)
+        Me.SplitContainer1.Size = New System.Drawing.Size(1012, 691)
+        Me.SplitContainer1.SplitterDistance = 868
+        Me.SplitContainer1.TabIndex = 2
+        '
+        'TextBox24
+        '
+        Me.TextBox24.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox24.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox24.ForeColor = System.Drawing.Color.Black
+        Me.TextBox24.Location = New System.Drawing.Point(626, 993)
+        Me.TextBox24.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox24.MaxLength = 20
+        Me.TextBox24.Name = "TextBox24"
+        Me.TextBox24.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox24.TabIndex = 389
+        Me.TextBox24.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox10
+        '
+        Me.TextBox10.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox10.Enabled = False
+        Me.TextBox10.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox10.ForeColor = System.Drawing.Color.Black
+        Me.TextBox10.Location = New System.Drawing.Point(45, 108)
+        Me.TextBox10.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox10.MaxLength = 20
+        Me.TextBox10.Name = "TextBox10"
+        Me.TextBox10.Size = New System.Drawing.Size(127, 24)
+        Me.TextBox10.TabIndex = 388
+        '
+        'CheckBox3
+        '
+        Me.CheckBox3.AutoSize = True
+        Me.CheckBox3.BackColor = System.Drawing.SystemColors.Window
+        Me.CheckBox3.Location = New System.Drawing.Point(492, 812)
+        Me.CheckBox3.Name = "CheckBox3"
+        Me.CheckBox3.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox3.TabIndex = 387
+        Me.CheckBox3.UseVisualStyleBackColor = False
+        '
+        'TextBox8
+        '
+        Me.TextBox8.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox8.Enabled = False
+        Me.TextBox8.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox8.ForeColor = System.Drawing.Color.Black
+        Me.TextBox8.Location = New System.Drawing.Point(341, 781)
+        Me.TextBox8.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox8.MaxLength = 20
+        Me.TextBox8.Name = "TextBox8"
+        Me.TextBox8.Size = New System.Drawing.Size(109, 24)
+        Me.TextBox8.TabIndex = 386
+        '
+        'TextBox7
+        '
+        Me.TextBox7.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox7.Enabled = False
+        Me.TextBox7.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox7.ForeColor = System.Drawing.Color.Black
+        Me.TextBox7.Location = New System.Drawing.Point(266, 937)
+        Me.TextBox7.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox7.MaxLength = 20
+        Me.TextBox7.Name = "TextBox7"
+        Me.TextBox7.Size = New System.Drawing.Size(114, 24)
+        Me.TextBox7.TabIndex = 385
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.AutoSize = True
+        Me.CheckBox2.BackColor = System.Drawing.SystemColors.Window
+        Me.CheckBox2.Location = New System.Drawing.Point(266, 812)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox2.TabIndex = 379
+        Me.CheckBox2.UseVisualStyleBackColor = False
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.BackColor = System.Drawing.SystemColors.Window
+        Me.CheckBox1.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CheckBox1.Location = New System.Drawing.Point(186, 812)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox1.TabIndex = 378
+        Me.CheckBox1.UseVisualStyleBackColor = False
+        '
+        'TextBox23
+        '
+        Me.TextBox23.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox23.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox23.ForeColor = System.Drawing.Color.Black
+        Me.TextBox23.Location = New System.Drawing.Point(626, 963)
+        Me.TextBox23.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox23.MaxLength = 20
+        Me.TextBox23.Name = "TextBox23"
+        Me.TextBox23.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox23.TabIndex = 289
+        Me.TextBox23.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox22
+        '
+        Me.TextBox22.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox22.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox22.ForeColor = System.Drawing.Color.Black
+        Me.TextBox22.Location = New System.Drawing.Point(626, 933)
+        Me.TextBox22.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox22.MaxLength = 20
+        Me.TextBox22.Name = "TextBox22"
+        Me.TextBox22.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox22.TabIndex = 288
+        Me.TextBox22.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox21
+        '
+        Me.TextBox21.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox21.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox21.ForeColor = System.Drawing.Color.Black
+        Me.TextBox21.Location = New System.Drawing.Point(626, 903)
+        Me.TextBox21.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox21.MaxLength = 20
+        Me.TextBox21.Name = "TextBox21"
+        Me.TextBox21.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox21.TabIndex = 287
+        Me.TextBox21.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox20
+        '
+        Me.TextBox20.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox20.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox20.ForeColor = System.Drawing.Color.Black
+        Me.TextBox20.Location = New System.Drawing.Point(626, 873)
+        Me.TextBox20.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox20.MaxLength = 20
+        Me.TextBox20.Name = "TextBox20"
+        Me.TextBox20.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox20.TabIndex = 286
+        Me.TextBox20.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox19
+        '
+        Me.TextBox19.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox19.Enabled = False
+        Me.TextBox19.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox19.ForeColor = System.Drawing.Color.Black
+        Me.TextBox19.Location = New System.Drawing.Point(644, 259)
+        Me.TextBox19.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox19.MaxLength = 20
+        Me.TextBox19.Name = "TextBox19"
+        Me.TextBox19.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox19.TabIndex = 285
+        Me.TextBox19.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox18
+        '
+        Me.TextBox18.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox18.Enabled = False
+        Me.TextBox18.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox18.ForeColor = System.Drawing.Color.Black
+        Me.TextBox18.Location = New System.Drawing.Point(644, 229)
+        Me.TextBox18.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox18.MaxLength = 20
+        Me.TextBox18.Name = "TextBox18"
+        Me.TextBox18.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox18.TabIndex = 284
+        Me.TextBox18.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox17
+        '
+        Me.TextBox17.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox17.Enabled = False
+        Me.TextBox17.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox17.ForeColor = System.Drawing.Color.Black
+        Me.TextBox17.Location = New System.Drawing.Point(644, 199)
+        Me.TextBox17.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox17.MaxLength = 20
+        Me.TextBox17.Name = "TextBox17"
+        Me.TextBox17.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox17.TabIndex = 283
+        Me.TextBox17.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox16
+        '
+        Me.TextBox16.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox16.Enabled = False
+        Me.TextBox16.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox16.ForeColor = System.Drawing.Color.Black
+        Me.TextBox16.Location = New System.Drawing.Point(644, 169)
+        Me.TextBox16.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox16.MaxLength = 20
+        Me.TextBox16.Name = "TextBox16"
+        Me.TextBox16.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox16.TabIndex = 282
+        Me.TextBox16.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox15
+        '
+        Me.TextBox15.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox15.Enabled = False
+        Me.TextBox15.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox15.ForeColor = System.Drawing.Color.Black
+        Me.TextBox15.Location = New System.Drawing.Point(644, 139)
+        Me.TextBox15.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox15.MaxLength = 20
+        Me.TextBox15.Name = "TextBox15"
+        Me.TextBox15.Size = New System.Drawing.Size(167, 24)
+        Me.TextBox15.TabIndex = 281
+        Me.TextBox15.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox14
+        '
+        Me.TextBox14.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox14.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox14.ForeColor = System.Drawing.Color.Black
+        Me.TextBox14.Location = New System.Drawing.Point(719, 827)
+        Me.TextBox14.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox14.MaxLength = 20
+        Me.TextBox14.Name = "TextBox14"
+        Me.TextBox14.Size = New System.Drawing.Size(90, 24)
+        Me.TextBox14.TabIndex = 280
+        '
+        'TextBox13
+        '
+        Me.TextBox13.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox13.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox13.ForeColor = System.Drawing.Color.Black
+        Me.TextBox13.Location = New System.Drawing.Point(357, 810)
+        Me.TextBox13.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox13.MaxLength = 20
+        Me.TextBox13.Name = "TextBox13"
+        Me.TextBox13.Size = New System.Drawing.Size(93, 24)
+        Me.TextBox13.TabIndex = 279
+        '
+        'TextBox9
+        '
+        Me.TextBox9.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox9.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox9.ForeColor = System.Drawing.Color.Black
+        Me.TextBox9.Location = New System.Drawing.Point(458, 783)
+        Me.TextBox9.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox9.MaxLength = 20
+        Me.TextBox9.Name = "TextBox9"
+        Me.TextBox9.Size = New System.Drawing.Size(110, 21)
+        Me.TextBox9.TabIndex = 275
+        '
+        'TextBox6
+        '
+        Me.TextBox6.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox6.Enabled = False
+        Me.TextBox6.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox6.ForeColor = System.Drawing.Color.Black
+        Me.TextBox6.Location = New System.Drawing.Point(222, 937)
+        Me.TextBox6.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox6.MaxLength = 20
+        Me.TextBox6.Name = "TextBox6"
+        Me.TextBox6.Size = New System.Drawing.Size(36, 24)
+        Me.TextBox6.TabIndex = 272
+        '
+        'TextBox5
+        '
+        Me.TextBox5.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox5.Enabled = False
+        Me.TextBox5.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox5.ForeColor = System.Drawing.Color.Black
+        Me.TextBox5.Location = New System.Drawing.Point(52, 937)
+        Me.TextBox5.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox5.MaxLength = 20
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New System.Drawing.Size(162, 24)
+        Me.TextBox5.TabIndex = 271
+        '
+        'TextBox4
+        '
+        Me.TextBox4.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox4.Enabled = False
+        Me.TextBox4.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox4.ForeColor = System.Drawing.Color.Black
+        Me.TextBox4.Location = New System.Drawing.Point(52, 905)
+        Me.TextBox4.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox4.MaxLength = 20
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New System.Drawing.Size(328, 24)
+        Me.TextBox4.TabIndex = 270
+        '
+        'TextBox3
+        '
+        Me.TextBox3.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox3.Enabled = False
+        Me.TextBox3.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox3.ForeColor = System.Drawing.Color.Black
+        Me.TextBox3.Location = New System.Drawing.Point(52, 873)
+        Me.TextBox3.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox3.MaxLength = 20
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New System.Drawing.Size(328, 24)
+        Me.TextBox3.TabIndex = 269
+        '
+        'TextBox2
+        '
+        Me.TextBox2.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox2.Enabled = False
+        Me.TextBox2.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox2.ForeColor = System.Drawing.Color.Black
+        Me.TextBox2.Location = New System.Drawing.Point(182, 781)
+        Me.TextBox2.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox2.MaxLength = 20
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(141, 24)
+        Me.TextBox2.TabIndex = 268
+        '
+        'C1PictureBox1
+        '
+        Me.C1PictureBox1.BackgroundImage = My.Resources.Resources.OK_WTH10001
+        Me.C1PictureBox1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.C1PictureBox1.Location = New System.Drawing.Point(0, 0)
+        Me.C1PictureBox1.Name = "C1PictureBox1"
+        Me.C1PictureBox1.Size = New System.Drawing.Size(851, 1100)
+        Me.C1PictureBox1.TabIndex = 2
+        Me.C1PictureBox1.TabStop = False
+        '
+        'TextBox1
+        '
+        Me.TextBox1.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox1.Enabled = False
+        Me.TextBox1.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox1.ForeColor = System.Drawing.Color.Black
+        Me.TextBox1.Location = New System.Drawing.Point(43, 781)
+        Me.TextBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox1.MaxLength = 20
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(131, 24)
+        Me.TextBox1.TabIndex = 391
+        '
+        'TextBox25
+        '
+        Me.TextBox25.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox25.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox25.ForeColor = System.Drawing.Color.Black
+        Me.TextBox25.Location = New System.Drawing.Point(374, 973)
+        Me.TextBox25.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox25.MaxLength = 20
+        Me.TextBox25.Name = "TextBox25"
+        Me.TextBox25.Size = New System.Drawing.Size(87, 24)
+        Me.TextBox25.TabIndex = 392
+        '
+        'TextBox11
+        '
+        Me.TextBox11.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox11.Enabled = False
+        Me.TextBox11.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox11.ForeColor = System.Drawing.Color.Black
+        Me.TextBox11.Location = New System.Drawing.Point(180, 108)
+        Me.TextBox11.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox11.MaxLength = 20
+        Me.TextBox11.Name = "TextBox11"
+        Me.TextBox11.Size = New System.Drawing.Size(148, 24)
+        Me.TextBox11.TabIndex = 393
+        '
+        'TextBox12
+        '
+        Me.TextBox12.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox12.Enabled = False
+        Me.TextBox12.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox12.ForeColor = System.Drawing.Color.Black
+        Me.TextBox12.Location = New System.Drawing.Point(336, 108)
+        Me.TextBox12.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox12.MaxLength = 20
+        Me.TextBox12.Name = "TextBox12"
+        Me.TextBox12.Size = New System.Drawing.Size(116, 24)
+        Me.TextBox12.TabIndex = 394
+        '
+        'TextBox26
+        '
+        Me.TextBox26.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox26.Enabled = False
+        Me.TextBox26.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox26.ForeColor = System.Drawing.Color.Black
+        Me.TextBox26.Location = New System.Drawing.Point(259, 218)
+        Me.TextBox26.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox26.MaxLength = 20
+        Me.TextBox26.Name = "TextBox26"
+        Me.TextBox26.Size = New System.Drawing.Size(114, 24)
+        Me.TextBox26.TabIndex = 399
+        '
+        'TextBox27
+        '
+        Me.TextBox27.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox27.Enabled = False
+        Me.TextBox27.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox27.ForeColor = System.Drawing.Color.Black
+        Me.TextBox27.Location = New System.Drawing.Point(215, 218)
+        Me.TextBox27.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox27.MaxLength = 20
+        Me.TextBox27.Name = "TextBox27"
+        Me.TextBox27.Size = New System.Drawing.Size(36, 24)
+        Me.TextBox27.TabIndex = 398
+        '
+        'TextBox28
+        '
+        Me.TextBox28.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox28.Enabled = False
+        Me.TextBox28.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox28.ForeColor = System.Drawing.Color.Black
+        Me.TextBox28.Location = New System.Drawing.Point(45, 218)
+        Me.TextBox28.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox28.MaxLength = 20
+        Me.TextBox28.Name = "TextBox28"
+        Me.TextBox28.Size = New System.Drawing.Size(162, 24)
+        Me.TextBox28.TabIndex = 397
+        '
+        'TextBox29
+        '
+        Me.TextBox29.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox29.Enabled = False
+        Me.TextBox29.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox29.ForeColor = System.Drawing.Color.Black
+        Me.TextBox29.Location = New System.Drawing.Point(45, 186)
+        Me.TextBox29.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox29.MaxLength = 20
+        Me.TextBox29.Name = "TextBox29"
+        Me.TextBox29.Size = New System.Drawing.Size(328, 24)
+        Me.TextBox29.TabIndex = 396
+        '
+        'TextBox30
+        '
+        Me.TextBox30.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox30.Enabled = False
+        Me.TextBox30.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox30.ForeColor = System.Drawing.Color.Black
+        Me.TextBox30.Location = New System.Drawing.Point(45, 154)
+        Me.TextBox30.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox30.MaxLength = 20
+        Me.TextBox30.Name = "TextBox30"
+        Me.TextBox30.Size = New System.Drawing.Size(328, 24)
+        Me.TextBox30.TabIndex = 395
+        '
+        'OK_WTH10001
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.ActCancel
+        Me.CaptionFont = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.CausesValidation = False
+        Me.ClientSize = New System.Drawing.Size(1012, 691)
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.Font = New System.Drawing.Font("MS Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "OK_WTH10001"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.SplitContainer1.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel1.PerformLayout()
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainer1.ResumeLayout(False)
+        CType(Me.C1PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents ActPrint As C1.Win.C1Input.C1Button
+    Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents C1PictureBox1 As C1.Win.C1Input.C1PictureBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox21 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox20 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox19 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox16 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox15 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox14 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox13 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox24 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox25 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox26 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox27 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox28 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox29 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox30 As System.Windows.Forms.TextBox
+End Class

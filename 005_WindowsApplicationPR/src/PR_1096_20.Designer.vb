@@ -1,0 +1,458 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PR_1096_20
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton
+        Me.TextBox9 = New System.Windows.Forms.TextBox
+        Me.cmb1099Form = New System.Windows.Forms.ComboBox
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton
+        Me.c1DateEdit1 = New C1.Win.C1Input.C1DateEdit
+        Me.TextBox8 = New System.Windows.Forms.TextBox
+        Me.chkFinalReturn = New System.Windows.Forms.CheckBox
+        Me.TextBox7 = New System.Windows.Forms.TextBox
+        Me.TextBox6 = New System.Windows.Forms.TextBox
+        Me.TextBox5 = New System.Windows.Forms.TextBox
+        Me.TextBox4 = New System.Windows.Forms.TextBox
+        Me.TextBox3 = New System.Windows.Forms.TextBox
+        Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.txtPhone = New System.Windows.Forms.TextBox
+        Me.txtAddress3 = New System.Windows.Forms.TextBox
+        Me.txtAddress2 = New System.Windows.Forms.TextBox
+        Me.txtAddress1 = New System.Windows.Forms.TextBox
+        Me.txtName = New System.Windows.Forms.TextBox
+        Me.txtFederalID = New System.Windows.Forms.TextBox
+        Me.C1PictureBox1 = New C1.Win.C1Input.C1PictureBox
+        Me.ActPrint = New C1.Win.C1Input.C1Button
+        Me.ActPrintOverlay = New C1.Win.C1Input.C1Button
+        Me.ActCancel = New C1.Win.C1Input.C1Button
+        Me.C1PdfDocument1 = New C1.C1Pdf.C1PdfDocument
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        CType(Me.c1DateEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'SplitContainer1
+        '
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
+        Me.SplitContainer1.Font = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SplitContainer1.IsSplitterFixed = True
+        Me.SplitContainer1.Location = New System.Drawing.Point(0, 0)
+        Me.SplitContainer1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.SplitContainer1.Name = ""
+        '
+        'SplitContainer1.Panel1
+        '
+        Me.SplitContainer1.Panel1.AutoScroll = True
+        Me.SplitContainer1.Panel1.BackColor = System.Drawing.SystemColors.Window
+        Me.SplitContainer1.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.SplitContainer1.Panel1.Controls.Add(Me.RadioButton2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox9)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.cmb1099Form)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.RadioButton1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.c1DateEdit1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox8)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.chkFinalReturn)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox7)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox6)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox5)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox4)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtPhone)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtAddress3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtAddress2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtAddress1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtName)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtFederalID)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.C1PictureBox1)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.ActPrint)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.ActPrintOverlay)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.ActCancel)
+        Me.SplitContainer1.Size = New System.Drawing.Size(1012, 691)
+        Me.SplitContainer1.SplitterDistance = 868
+        Me.SplitContainer1.TabIndex = 0
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Checked = True
+        Me.RadioButton2.Enabled = False
+        Me.RadioButton2.Location = New System.Drawing.Point(171, 493)
+        Me.RadioButton2.Name = ""
+        Me.RadioButton2.Size = New System.Drawing.Size(14, 13)
+        Me.RadioButton2.TabIndex = 248
+        Me.RadioButton2.TabStop = True
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'TextBox9
+        '
+        Me.TextBox9.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox9.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox9.Location = New System.Drawing.Point(96, 168)
+        Me.TextBox9.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox9.MaxLength = 0
+        Me.TextBox9.Name = ""
+        Me.TextBox9.ReadOnly = True
+        Me.TextBox9.Size = New System.Drawing.Size(314, 19)
+        Me.TextBox9.TabIndex = 247
+        Me.TextBox9.TabStop = False
+        '
+        'cmb1099Form
+        '
+        Me.cmb1099Form.BackColor = System.Drawing.SystemColors.Window
+        Me.cmb1099Form.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb1099Form.Font = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmb1099Form.FormattingEnabled = True
+        Me.cmb1099Form.Location = New System.Drawing.Point(672, 145)
+        Me.cmb1099Form.Name = ""
+        Me.cmb1099Form.Size = New System.Drawing.Size(116, 23)
+        Me.cmb1099Form.TabIndex = 246
+        Me.cmb1099Form.Visible = False
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Enabled = False
+        Me.RadioButton1.Location = New System.Drawing.Point(128, 493)
+        Me.RadioButton1.Name = ""
+        Me.RadioButton1.Size = New System.Drawing.Size(14, 13)
+        Me.RadioButton1.TabIndex = 231
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        Me.RadioButton1.Visible = False
+        '
+        'c1DateEdit1
+        '
+        Me.c1DateEdit1.Calendar.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.c1DateEdit1.FormatType = C1.Win.C1Input.FormatTypeEnum.ShortDate
+        Me.c1DateEdit1.Location = New System.Drawing.Point(699, 612)
+        Me.c1DateEdit1.Name = ""
+        Me.c1DateEdit1.Size = New System.Drawing.Size(129, 21)
+        Me.c1DateEdit1.TabIndex = 1
+        Me.c1DateEdit1.Tag = Nothing
+        Me.c1DateEdit1.VisualStyle = C1.Win.C1Input.VisualStyle.System
+        '
+        'TextBox8
+        '
+        Me.TextBox8.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox8.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox8.Location = New System.Drawing.Point(527, 614)
+        Me.TextBox8.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox8.MaxLength = 0
+        Me.TextBox8.Name = ""
+        Me.TextBox8.Size = New System.Drawing.Size(122, 19)
+        Me.TextBox8.TabIndex = 0
+        '
+        'chkFinalReturn
+        '
+        Me.chkFinalReturn.AutoSize = True
+        Me.chkFinalReturn.BackColor = System.Drawing.Color.Transparent
+        Me.chkFinalReturn.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkFinalReturn.Location = New System.Drawing.Point(767, 370)
+        Me.chkFinalReturn.Margin = New System.Windows.Forms.Padding(4)
+        Me.chkFinalReturn.Name = ""
+        Me.chkFinalReturn.Size = New System.Drawing.Size(15, 14)
+        Me.chkFinalReturn.TabIndex = 63
+        Me.chkFinalReturn.TabStop = False
+        Me.chkFinalReturn.UseVisualStyleBackColor = False
+        '
+        'TextBox7
+        '
+        Me.TextBox7.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox7.Enabled = False
+        Me.TextBox7.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox7.Location = New System.Drawing.Point(623, 347)
+        Me.TextBox7.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox7.MaxLength = 0
+        Me.TextBox7.Name = ""
+        Me.TextBox7.Size = New System.Drawing.Size(165, 19)
+        Me.TextBox7.TabIndex = 62
+        Me.TextBox7.TabStop = False
+        '
+        'TextBox6
+        '
+        Me.TextBox6.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox6.Enabled = False
+        Me.TextBox6.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox6.Location = New System.Drawing.Point(484, 347)
+        Me.TextBox6.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox6.MaxLength = 0
+        Me.TextBox6.Name = ""
+        Me.TextBox6.Size = New System.Drawing.Size(121, 19)
+        Me.TextBox6.TabIndex = 61
+        Me.TextBox6.TabStop = False
+        '
+        'TextBox5
+        '
+        Me.TextBox5.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox5.Enabled = False
+        Me.TextBox5.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox5.Location = New System.Drawing.Point(355, 347)
+        Me.TextBox5.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox5.MaxLength = 0
+        Me.TextBox5.Name = ""
+        Me.TextBox5.Size = New System.Drawing.Size(105, 19)
+        Me.TextBox5.TabIndex = 60
+        Me.TextBox5.TabStop = False
+        '
+        'TextBox4
+        '
+        Me.TextBox4.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox4.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox4.Location = New System.Drawing.Point(213, 347)
+        Me.TextBox4.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox4.MaxLength = 0
+        Me.TextBox4.Name = ""
+        Me.TextBox4.ReadOnly = True
+        Me.TextBox4.Size = New System.Drawing.Size(133, 19)
+        Me.TextBox4.TabIndex = 59
+        Me.TextBox4.TabStop = False
+        '
+        'TextBox3
+        '
+        Me.TextBox3.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox3.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox3.Location = New System.Drawing.Point(355, 314)
+        Me.TextBox3.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox3.MaxLength = 0
+        Me.TextBox3.Name = ""
+        Me.TextBox3.ReadOnly = True
+        Me.TextBox3.Size = New System.Drawing.Size(198, 19)
+        Me.TextBox3.TabIndex = 58
+        Me.TextBox3.TabStop = False
+        '
+        'TextBox2
+        '
+        Me.TextBox2.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox2.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox2.Location = New System.Drawing.Point(72, 314)
+        Me.TextBox2.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox2.MaxLength = 0
+        Me.TextBox2.Name = ""
+        Me.TextBox2.ReadOnly = True
+        Me.TextBox2.Size = New System.Drawing.Size(275, 19)
+        Me.TextBox2.TabIndex = 57
+        Me.TextBox2.TabStop = False
+        '
+        'TextBox1
+        '
+        Me.TextBox1.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox1.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox1.Location = New System.Drawing.Point(72, 283)
+        Me.TextBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox1.MaxLength = 0
+        Me.TextBox1.Name = ""
+        Me.TextBox1.Size = New System.Drawing.Size(275, 19)
+        Me.TextBox1.TabIndex = 56
+        Me.TextBox1.TabStop = False
+        '
+        'txtPhone
+        '
+        Me.txtPhone.BackColor = System.Drawing.SystemColors.Window
+        Me.txtPhone.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPhone.Location = New System.Drawing.Point(355, 283)
+        Me.txtPhone.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPhone.MaxLength = 0
+        Me.txtPhone.Name = ""
+        Me.txtPhone.ReadOnly = True
+        Me.txtPhone.Size = New System.Drawing.Size(198, 19)
+        Me.txtPhone.TabIndex = 55
+        Me.txtPhone.TabStop = False
+        '
+        'txtAddress3
+        '
+        Me.txtAddress3.BackColor = System.Drawing.SystemColors.Window
+        Me.txtAddress3.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAddress3.Location = New System.Drawing.Point(96, 247)
+        Me.txtAddress3.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress3.MaxLength = 0
+        Me.txtAddress3.Name = ""
+        Me.txtAddress3.ReadOnly = True
+        Me.txtAddress3.Size = New System.Drawing.Size(314, 19)
+        Me.txtAddress3.TabIndex = 54
+        Me.txtAddress3.TabStop = False
+        '
+        'txtAddress2
+        '
+        Me.txtAddress2.BackColor = System.Drawing.SystemColors.Window
+        Me.txtAddress2.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAddress2.Location = New System.Drawing.Point(96, 217)
+        Me.txtAddress2.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress2.MaxLength = 0
+        Me.txtAddress2.Name = ""
+        Me.txtAddress2.ReadOnly = True
+        Me.txtAddress2.Size = New System.Drawing.Size(314, 19)
+        Me.txtAddress2.TabIndex = 53
+        Me.txtAddress2.TabStop = False
+        '
+        'txtAddress1
+        '
+        Me.txtAddress1.BackColor = System.Drawing.SystemColors.Window
+        Me.txtAddress1.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAddress1.Location = New System.Drawing.Point(96, 198)
+        Me.txtAddress1.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress1.MaxLength = 0
+        Me.txtAddress1.Name = ""
+        Me.txtAddress1.ReadOnly = True
+        Me.txtAddress1.Size = New System.Drawing.Size(314, 19)
+        Me.txtAddress1.TabIndex = 52
+        Me.txtAddress1.TabStop = False
+        '
+        'txtName
+        '
+        Me.txtName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtName.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtName.Location = New System.Drawing.Point(96, 149)
+        Me.txtName.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtName.MaxLength = 0
+        Me.txtName.Name = ""
+        Me.txtName.ReadOnly = True
+        Me.txtName.Size = New System.Drawing.Size(314, 19)
+        Me.txtName.TabIndex = 51
+        Me.txtName.TabStop = False
+        '
+        'txtFederalID
+        '
+        Me.txtFederalID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtFederalID.Font = New System.Drawing.Font("", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFederalID.Location = New System.Drawing.Point(72, 347)
+        Me.txtFederalID.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtFederalID.MaxLength = 0
+        Me.txtFederalID.Name = ""
+        Me.txtFederalID.ReadOnly = True
+        Me.txtFederalID.Size = New System.Drawing.Size(133, 19)
+        Me.txtFederalID.TabIndex = 50
+        Me.txtFederalID.TabStop = False
+        '
+        'C1PictureBox1
+        '
+        Me.C1PictureBox1.BackgroundImage = My.Resources.Resources.f1096_21
+        Me.C1PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.C1PictureBox1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.C1PictureBox1.Location = New System.Drawing.Point(0, 0)
+        Me.C1PictureBox1.Name = ""
+        Me.C1PictureBox1.Size = New System.Drawing.Size(851, 1100)
+        Me.C1PictureBox1.TabIndex = 1
+        Me.C1PictureBox1.TabStop = False
+        '
+        'ActPrint
+        '
+        Me.ActPrint.Font = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActPrint.Location = New System.Drawing.Point(17, 56)
+        Me.ActPrint.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActPrint.Name = ""
+        Me.ActPrint.Size = New System.Drawing.Size(110, 35)
+        Me.ActPrint.TabIndex = 2
+        Me.ActPrint.Text = ""
+        Me.ActPrint.UseVisualStyleBackColor = True
+        '
+        'ActPrintOverlay
+        '
+        Me.ActPrintOverlay.Font = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActPrintOverlay.Location = New System.Drawing.Point(17, 13)
+        Me.ActPrintOverlay.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActPrintOverlay.Name = ""
+        Me.ActPrintOverlay.Size = New System.Drawing.Size(110, 35)
+        Me.ActPrintOverlay.TabIndex = 0
+        Me.ActPrintOverlay.Text = ""
+        Me.ActPrintOverlay.UseVisualStyleBackColor = True
+        '
+        'ActCancel
+        '
+        Me.ActCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ActCancel.Font = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActCancel.Location = New System.Drawing.Point(17, 99)
+        Me.ActCancel.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActCancel.Name = ""
+        Me.ActCancel.Size = New System.Drawing.Size(110, 35)
+        Me.ActCancel.TabIndex = 1
+        Me.ActCancel.Text = ""
+        Me.ActCancel.UseVisualStyleBackColor = True
+        '
+        'C1PdfDocument1
+        '
+        Me.C1PdfDocument1.RotateAngle = 0
+        Me.C1PdfDocument1.UseFileCaching = False
+        '
+        'PR_1096_20
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.CancelButton = Me.ActCancel
+        Me.CaptionFont = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CausesValidation = False
+        Me.ClientSize = New System.Drawing.Size(1012, 691)
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.Font = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = ""
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = ""
+        Me.SplitContainer1.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel1.PerformLayout()
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainer1.ResumeLayout(False)
+        CType(Me.c1DateEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
+    Friend WithEvents C1PictureBox1 As C1.Win.C1Input.C1PictureBox
+    Friend WithEvents ActPrintOverlay As C1.Win.C1Input.C1Button
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents txtFederalID As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents chkFinalReturn As System.Windows.Forms.CheckBox
+    Friend WithEvents c1DateEdit1 As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents cmb1099Form As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents ActPrint As C1.Win.C1Input.C1Button
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+End Class

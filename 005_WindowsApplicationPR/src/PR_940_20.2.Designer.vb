@@ -1,0 +1,833 @@
+Partial Class PR_940_20
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart2()
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(212, 94)
+        Me.TextBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox1.MaxLength = 1
+        Me.TextBox1.Name = global.Microsoft.VisualBasic.ChrW(10)
+        Me.TextBox1.Size = New System.Drawing.Size(24, 21)
+        Me.TextBox1.TabIndex = 378
+        Me.TextBox1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.BackColor = System.Drawing.SystemColors.Window
+        Me.CheckBox1.Location = New System.Drawing.Point(632, 419)
+        Me.CheckBox1.Name = global.Microsoft.VisualBasic.ChrW(2)
+        Me.CheckBox1.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox1.TabIndex = 377
+        Me.CheckBox1.UseVisualStyleBackColor = False
+        '
+        'C1PictureBox1
+        '
+        Me.C1PictureBox1.BackgroundImage = Global.WindowsApplication_PR.My.Resources.Resources._21_f940_1
+        Me.C1PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.C1PictureBox1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.C1PictureBox1.Location = New System.Drawing.Point(0, 0)
+        Me.C1PictureBox1.Name = global.Microsoft.VisualBasic.ChrW(1)
+        Me.C1PictureBox1.Size = New System.Drawing.Size(837, 1100)
+        Me.C1PictureBox1.TabIndex = 324
+        Me.C1PictureBox1.TabStop = False
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Controls.Add(Me.Panel2)
+        Me.TabPage2.Location = New System.Drawing.Point(4, 24)
+        Me.TabPage2.Name = global.Microsoft.VisualBasic.ChrW(9)
+        Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage2.Size = New System.Drawing.Size(860, 660)
+        Me.TabPage2.TabIndex = 1
+        Me.TabPage2.Text = "次__ページ目"
+        Me.TabPage2.UseVisualStyleBackColor = True
+        '
+        'Panel2
+        '
+        Me.Panel2.AutoScroll = True
+        Me.Panel2.Controls.Add(Me.TextBox48)
+        Me.Panel2.Controls.Add(Me.TextBox47)
+        Me.Panel2.Controls.Add(Me.TextBox46)
+        Me.Panel2.Controls.Add(Me.TextBox45)
+        Me.Panel2.Controls.Add(Me.TextBox49)
+        Me.Panel2.Controls.Add(Me.TextBox30)
+        Me.Panel2.Controls.Add(Me.TextBox29)
+        Me.Panel2.Controls.Add(Me.TextBox56)
+        Me.Panel2.Controls.Add(Me.TextBox55)
+        Me.Panel2.Controls.Add(Me.TextBox54)
+        Me.Panel2.Controls.Add(Me.TextBox53)
+        Me.Panel2.Controls.Add(Me.TextBox52)
+        Me.Panel2.Controls.Add(Me.TextBox51)
+        Me.Panel2.Controls.Add(Me.TextBox50)
+        Me.Panel2.Controls.Add(Me.TextBox44)
+        Me.Panel2.Controls.Add(Me.TextBox43)
+        Me.Panel2.Controls.Add(Me.TextBox42)
+        Me.Panel2.Controls.Add(Me.TextBox41)
+        Me.Panel2.Controls.Add(Me.TextBox40)
+        Me.Panel2.Controls.Add(Me.TextBox39)
+        Me.Panel2.Controls.Add(Me.TextBox38)
+        Me.Panel2.Controls.Add(Me.TextBox37)
+        Me.Panel2.Controls.Add(Me.TextBox36)
+        Me.Panel2.Controls.Add(Me.TextBox35)
+        Me.Panel2.Controls.Add(Me.TextBox34)
+        Me.Panel2.Controls.Add(Me.TextBox33)
+        Me.Panel2.Controls.Add(Me.TextBox32)
+        Me.Panel2.Controls.Add(Me.TextBox31)
+        Me.Panel2.Controls.Add(Me.CheckBox11)
+        Me.Panel2.Controls.Add(Me.CheckBox5)
+        Me.Panel2.Controls.Add(Me.CheckBox4)
+        Me.Panel2.Controls.Add(Me.C1PictureBox2)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(3, 3)
+        Me.Panel2.Name = global.Microsoft.VisualBasic.ChrW(6)
+        Me.Panel2.Size = New System.Drawing.Size(854, 654)
+        Me.Panel2.TabIndex = 0
+        '
+        'TextBox48
+        '
+        Me.TextBox48.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox48.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox48.ForeColor = System.Drawing.Color.Black
+        Me.TextBox48.Location = New System.Drawing.Point(625, 911)
+        Me.TextBox48.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox48.MaxLength = 0
+        Me.TextBox48.Name = "Me.TextBox49"
+        Me.TextBox48.Size = New System.Drawing.Size(163, 21)
+        Me.TextBox48.TabIndex = 395
+        '
+        'TextBox47
+        '
+        Me.TextBox47.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox47.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox47.ForeColor = System.Drawing.Color.Black
+        Me.TextBox47.Location = New System.Drawing.Point(419, 911)
+        Me.TextBox47.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox47.MaxLength = 0
+        Me.TextBox47.Name = "TextBox94"
+        Me.TextBox47.Size = New System.Drawing.Size(142, 21)
+        Me.TextBox47.TabIndex = 394
+        '
+        'TextBox46
+        '
+        Me.TextBox46.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox46.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox46.ForeColor = System.Drawing.Color.Black
+        Me.TextBox46.Location = New System.Drawing.Point(199, 911)
+        Me.TextBox46.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox46.MaxLength = 0
+        Me.TextBox46.Name = "Me.TextBox48"
+        Me.TextBox46.Size = New System.Drawing.Size(169, 21)
+        Me.TextBox46.TabIndex = 393
+        '
+        'TextBox45
+        '
+        Me.TextBox45.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox45.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox45.ForeColor = System.Drawing.Color.Black
+        Me.TextBox45.Location = New System.Drawing.Point(199, 879)
+        Me.TextBox45.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox45.MaxLength = 0
+        Me.TextBox45.Name = "TextBox91"
+        Me.TextBox45.Size = New System.Drawing.Size(362, 21)
+        Me.TextBox45.TabIndex = 392
+        '
+        'TextBox49
+        '
+        Me.TextBox49.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox49.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox49.ForeColor = System.Drawing.Color.Black
+        Me.TextBox49.Location = New System.Drawing.Point(625, 879)
+        Me.TextBox49.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox49.MaxLength = 0
+        Me.TextBox49.Name = "TextBox39"
+        Me.TextBox49.Size = New System.Drawing.Size(163, 21)
+        Me.TextBox49.TabIndex = 391
+        '
+        'TextBox30
+        '
+        Me.TextBox30.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox30.Enabled = False
+        Me.TextBox30.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox30.ForeColor = System.Drawing.Color.Black
+        Me.TextBox30.Location = New System.Drawing.Point(560, 79)
+        Me.TextBox30.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox30.MaxLength = 0
+        Me.TextBox30.Name = "TextBox30"
+        Me.TextBox30.Size = New System.Drawing.Size(187, 21)
+        Me.TextBox30.TabIndex = 389
+        '
+        'TextBox29
+        '
+        Me.TextBox29.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox29.Enabled = False
+        Me.TextBox29.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox29.ForeColor = System.Drawing.Color.Black
+        Me.TextBox29.Location = New System.Drawing.Point(54, 79)
+        Me.TextBox29.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox29.MaxLength = 0
+        Me.TextBox29.Name = "TextBox29"
+        Me.TextBox29.Size = New System.Drawing.Size(484, 21)
+        Me.TextBox29.TabIndex = 388
+        '
+        'TextBox56
+        '
+        Me.TextBox56.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox56.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox56.ForeColor = System.Drawing.Color.Black
+        Me.TextBox56.Location = New System.Drawing.Point(753, 429)
+        Me.TextBox56.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox56.MaxLength = 1
+        Me.TextBox56.Name = "TextBox81"
+        Me.TextBox56.Size = New System.Drawing.Size(28, 21)
+        Me.TextBox56.TabIndex = 387
+        '
+        'TextBox55
+        '
+        Me.TextBox55.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox55.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox55.ForeColor = System.Drawing.Color.Black
+        Me.TextBox55.Location = New System.Drawing.Point(713, 429)
+        Me.TextBox55.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox55.MaxLength = 1
+        Me.TextBox55.Name = "TextBox80"
+        Me.TextBox55.Size = New System.Drawing.Size(28, 21)
+        Me.TextBox55.TabIndex = 386
+        '
+        'TextBox54
+        '
+        Me.TextBox54.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox54.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox54.ForeColor = System.Drawing.Color.Black
+        Me.TextBox54.Location = New System.Drawing.Point(673, 429)
+        Me.TextBox54.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox54.MaxLength = 1
+        Me.TextBox54.Name = "TextBox79"
+        Me.TextBox54.Size = New System.Drawing.Size(28, 21)
+        Me.TextBox54.TabIndex = 385
+        '
+        'TextBox53
+        '
+        Me.TextBox53.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox53.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox53.ForeColor = System.Drawing.Color.Black
+        Me.TextBox53.Location = New System.Drawing.Point(633, 429)
+        Me.TextBox53.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox53.MaxLength = 1
+        Me.TextBox53.Name = "TextBox78"
+        Me.TextBox53.Size = New System.Drawing.Size(28, 21)
+        Me.TextBox53.TabIndex = 384
+        '
+        'TextBox52
+        '
+        Me.TextBox52.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox52.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox52.ForeColor = System.Drawing.Color.Black
+        Me.TextBox52.Location = New System.Drawing.Point(622, 762)
+        Me.TextBox52.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox52.MaxLength = 0
+        Me.TextBox52.Name = "Me.TextBox84"
+        Me.TextBox52.Size = New System.Drawing.Size(166, 21)
+        Me.TextBox52.TabIndex = 383
+        '
+        'TextBox51
+        '
+        Me.TextBox51.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox51.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox51.ForeColor = System.Drawing.Color.Black
+        Me.TextBox51.Location = New System.Drawing.Point(624, 804)
+        Me.TextBox51.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox51.MaxLength = 0
+        Me.TextBox51.Name = "Me.TextBox85"
+        Me.TextBox51.Size = New System.Drawing.Size(108, 21)
+        Me.TextBox51.TabIndex = 382
+        '
+        'TextBox50
+        '
+        Me.TextBox50.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox50.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox50.ForeColor = System.Drawing.Color.Black
+        Me.TextBox50.Location = New System.Drawing.Point(625, 845)
+        Me.TextBox50.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox50.MaxLength = 0
+        Me.TextBox50.Name = "TextBox58"
+        Me.TextBox50.Size = New System.Drawing.Size(163, 21)
+        Me.TextBox50.TabIndex = 381
+        '
+        'TextBox44
+        '
+        Me.TextBox44.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox44.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox44.ForeColor = System.Drawing.Color.Black
+        Me.TextBox44.Location = New System.Drawing.Point(199, 844)
+        Me.TextBox44.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox44.MaxLength = 0
+        Me.TextBox44.Name = "Me.TextBox36"
+        Me.TextBox44.Size = New System.Drawing.Size(362, 21)
+        Me.TextBox44.TabIndex = 380
+        '
+        'TextBox43
+        '
+        Me.TextBox43.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox43.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox43.ForeColor = System.Drawing.Color.Black
+        Me.TextBox43.Location = New System.Drawing.Point(201, 762)
+        Me.TextBox43.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox43.MaxLength = 0
+        Me.TextBox43.Name = "Me.TextBox39"
+        Me.TextBox43.Size = New System.Drawing.Size(362, 21)
+        Me.TextBox43.TabIndex = 379
+        '
+        'TextBox42
+        '
+        Me.TextBox42.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox42.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox42.ForeColor = System.Drawing.Color.Black
+        Me.TextBox42.Location = New System.Drawing.Point(161, 655)
+        Me.TextBox42.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox42.MaxLength = 0
+        Me.TextBox42.Name = "TextBox28"
+        Me.TextBox42.Size = New System.Drawing.Size(112, 21)
+        Me.TextBox42.TabIndex = 378
+        '
+        'TextBox41
+        '
+        Me.TextBox41.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox41.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox41.ForeColor = System.Drawing.Color.Black
+        Me.TextBox41.Location = New System.Drawing.Point(593, 645)
+        Me.TextBox41.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox41.MaxLength = 0
+        Me.TextBox41.Name = "TextBox23"
+        Me.TextBox41.Size = New System.Drawing.Size(195, 21)
+        Me.TextBox41.TabIndex = 377
+        '
+        'TextBox40
+        '
+        Me.TextBox40.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox40.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox40.ForeColor = System.Drawing.Color.Black
+        Me.TextBox40.Location = New System.Drawing.Point(532, 611)
+        Me.TextBox40.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox40.MaxLength = 0
+        Me.TextBox40.Name = "TextBox22"
+        Me.TextBox40.Size = New System.Drawing.Size(256, 21)
+        Me.TextBox40.TabIndex = 376
+        '
+        'TextBox39
+        '
+        Me.TextBox39.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox39.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox39.ForeColor = System.Drawing.Color.Black
+        Me.TextBox39.Location = New System.Drawing.Point(532, 577)
+        Me.TextBox39.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox39.MaxLength = 0
+        Me.TextBox39.Name = "TextBox21"
+        Me.TextBox39.Size = New System.Drawing.Size(256, 21)
+        Me.TextBox39.TabIndex = 375
+        '
+        'TextBox38
+        '
+        Me.TextBox38.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox38.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox38.ForeColor = System.Drawing.Color.Black
+        Me.TextBox38.Location = New System.Drawing.Point(593, 429)
+        Me.TextBox38.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox38.MaxLength = 1
+        Me.TextBox38.Name = "TextBox20"
+        Me.TextBox38.Size = New System.Drawing.Size(28, 21)
+        Me.TextBox38.TabIndex = 374
+        '
+        'TextBox37
+        '
+        Me.TextBox37.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox37.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox37.ForeColor = System.Drawing.Color.Black
+        Me.TextBox37.Location = New System.Drawing.Point(593, 394)
+        Me.TextBox37.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox37.MaxLength = 0
+        Me.TextBox37.Name = "TextBox19"
+        Me.TextBox37.Size = New System.Drawing.Size(195, 21)
+        Me.TextBox37.TabIndex = 373
+        '
+        'TextBox36
+        '
+        Me.TextBox36.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox36.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox36.ForeColor = System.Drawing.Color.Black
+        Me.TextBox36.Location = New System.Drawing.Point(362, 394)
+        Me.TextBox36.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox36.MaxLength = 0
+        Me.TextBox36.Name = "TextBox18"
+        Me.TextBox36.Size = New System.Drawing.Size(209, 21)
+        Me.TextBox36.TabIndex = 372
+        '
+        'TextBox35
+        '
+        Me.TextBox35.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox35.Enabled = False
+        Me.TextBox35.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox35.ForeColor = System.Drawing.Color.Black
+        Me.TextBox35.Location = New System.Drawing.Point(481, 301)
+        Me.TextBox35.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox35.MaxLength = 0
+        Me.TextBox35.Name = "TextBox17"
+        Me.TextBox35.Size = New System.Drawing.Size(169, 21)
+        Me.TextBox35.TabIndex = 371
+        Me.TextBox35.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox34
+        '
+        Me.TextBox34.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox34.Enabled = False
+        Me.TextBox34.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox34.ForeColor = System.Drawing.Color.Black
+        Me.TextBox34.Location = New System.Drawing.Point(481, 268)
+        Me.TextBox34.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox34.MaxLength = 0
+        Me.TextBox34.Name = "TextBox16"
+        Me.TextBox34.Size = New System.Drawing.Size(169, 21)
+        Me.TextBox34.TabIndex = 370
+        Me.TextBox34.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox33
+        '
+        Me.TextBox33.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox33.Enabled = False
+        Me.TextBox33.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox33.ForeColor = System.Drawing.Color.Black
+        Me.TextBox33.Location = New System.Drawing.Point(481, 235)
+        Me.TextBox33.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox33.MaxLength = 0
+        Me.TextBox33.Name = "TextBox15"
+        Me.TextBox33.Size = New System.Drawing.Size(169, 21)
+        Me.TextBox33.TabIndex = 369
+        Me.TextBox33.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox32
+        '
+        Me.TextBox32.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox32.Enabled = False
+        Me.TextBox32.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox32.ForeColor = System.Drawing.Color.Black
+        Me.TextBox32.Location = New System.Drawing.Point(481, 202)
+        Me.TextBox32.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox32.MaxLength = 0
+        Me.TextBox32.Name = "TextBox14"
+        Me.TextBox32.Size = New System.Drawing.Size(169, 21)
+        Me.TextBox32.TabIndex = 368
+        Me.TextBox32.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox31
+        '
+        Me.TextBox31.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox31.Enabled = False
+        Me.TextBox31.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox31.ForeColor = System.Drawing.Color.Black
+        Me.TextBox31.Location = New System.Drawing.Point(481, 169)
+        Me.TextBox31.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox31.MaxLength = 0
+        Me.TextBox31.Name = "TextBox13"
+        Me.TextBox31.Size = New System.Drawing.Size(169, 21)
+        Me.TextBox31.TabIndex = 367
+        Me.TextBox31.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'CheckBox11
+        '
+        Me.CheckBox11.AutoSize = True
+        Me.CheckBox11.BackColor = System.Drawing.SystemColors.Window
+        Me.CheckBox11.Location = New System.Drawing.Point(776, 714)
+        Me.CheckBox11.Name = "CheckBox11"
+        Me.CheckBox11.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox11.TabIndex = 366
+        Me.CheckBox11.UseVisualStyleBackColor = False
+        '
+        'CheckBox5
+        '
+        Me.CheckBox5.AutoSize = True
+        Me.CheckBox5.BackColor = System.Drawing.SystemColors.Window
+        Me.CheckBox5.Location = New System.Drawing.Point(79, 456)
+        Me.CheckBox5.Name = "CheckBox5"
+        Me.CheckBox5.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox5.TabIndex = 365
+        Me.CheckBox5.UseVisualStyleBackColor = False
+        '
+        'CheckBox4
+        '
+        Me.CheckBox4.AutoSize = True
+        Me.CheckBox4.BackColor = System.Drawing.SystemColors.Window
+        Me.CheckBox4.Location = New System.Drawing.Point(79, 401)
+        Me.CheckBox4.Name = "CheckBox4"
+        Me.CheckBox4.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox4.TabIndex = 364
+        Me.CheckBox4.UseVisualStyleBackColor = False
+        '
+        'C1PictureBox2
+        '
+        Me.C1PictureBox2.BackgroundImage = Global.WindowsApplication_PR.My.Resources.Resources._21_f940_2
+        Me.C1PictureBox2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.C1PictureBox2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.C1PictureBox2.Location = New System.Drawing.Point(0, 0)
+        Me.C1PictureBox2.Name = global.Microsoft.VisualBasic.ChrW(1)
+        Me.C1PictureBox2.Size = New System.Drawing.Size(837, 1100)
+        Me.C1PictureBox2.TabIndex = 329
+        Me.C1PictureBox2.TabStop = False
+        '
+        'TabPage3
+        '
+        Me.TabPage3.Controls.Add(Me.Panel3)
+        Me.TabPage3.Location = New System.Drawing.Point(4, 24)
+        Me.TabPage3.Name = global.Microsoft.VisualBasic.ChrW(10)
+        Me.TabPage3.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage3.Size = New System.Drawing.Size(860, 660)
+        Me.TabPage3.TabIndex = 2
+        Me.TabPage3.Text = "次__ページ目"
+        Me.TabPage3.UseVisualStyleBackColor = True
+        '
+        'Panel3
+        '
+        Me.Panel3.AutoScroll = True
+        Me.Panel3.Controls.Add(Me.TextBox236)
+        Me.Panel3.Controls.Add(Me.TextBox235)
+        Me.Panel3.Controls.Add(Me.TextBox234)
+        Me.Panel3.Controls.Add(Me.TextBox233)
+        Me.Panel3.Controls.Add(Me.TextBox232)
+        Me.Panel3.Controls.Add(Me.TextBox231)
+        Me.Panel3.Controls.Add(Me.TextBox230)
+        Me.Panel3.Controls.Add(Me.TextBox229)
+        Me.Panel3.Controls.Add(Me.TextBox228)
+        Me.Panel3.Controls.Add(Me.TextBox227)
+        Me.Panel3.Controls.Add(Me.TextBox226)
+        Me.Panel3.Controls.Add(Me.TextBox225)
+        Me.Panel3.Controls.Add(Me.TextBox224)
+        Me.Panel3.Controls.Add(Me.TextBox223)
+        Me.Panel3.Controls.Add(Me.TextBox222)
+        Me.Panel3.Controls.Add(Me.TextBox221)
+        Me.Panel3.Controls.Add(Me.TextBox220)
+        Me.Panel3.Controls.Add(Me.TextBox219)
+        Me.Panel3.Controls.Add(Me.TextBox218)
+        Me.Panel3.Controls.Add(Me.TextBox217)
+        Me.Panel3.Controls.Add(Me.TextBox216)
+        Me.Panel3.Controls.Add(Me.TextBox215)
+        Me.Panel3.Controls.Add(Me.TextBox214)
+        Me.Panel3.Controls.Add(Me.TextBox213)
+        Me.Panel3.Controls.Add(Me.TextBox212)
+        Me.Panel3.Controls.Add(Me.TextBox211)
+        Me.Panel3.Controls.Add(Me.TextBox210)
+        Me.Panel3.Controls.Add(Me.TextBox209)
+        Me.Panel3.Controls.Add(Me.TextBox208)
+        Me.Panel3.Controls.Add(Me.TextBox207)
+        Me.Panel3.Controls.Add(Me.TextBox206)
+        Me.Panel3.Controls.Add(Me.TextBox205)
+        Me.Panel3.Controls.Add(Me.TextBox204)
+        Me.Panel3.Controls.Add(Me.TextBox203)
+        Me.Panel3.Controls.Add(Me.TextBox202)
+        Me.Panel3.Controls.Add(Me.TextBox201)
+        Me.Panel3.Controls.Add(Me.TextBox200)
+        Me.Panel3.Controls.Add(Me.TextBox199)
+        Me.Panel3.Controls.Add(Me.TextBox198)
+        Me.Panel3.Controls.Add(Me.TextBox197)
+        Me.Panel3.Controls.Add(Me.TextBox196)
+        Me.Panel3.Controls.Add(Me.TextBox195)
+        Me.Panel3.Controls.Add(Me.TextBox194)
+        Me.Panel3.Controls.Add(Me.TextBox193)
+        Me.Panel3.Controls.Add(Me.TextBox192)
+        Me.Panel3.Controls.Add(Me.TextBox191)
+        Me.Panel3.Controls.Add(Me.TextBox190)
+        Me.Panel3.Controls.Add(Me.TextBox189)
+        Me.Panel3.Controls.Add(Me.TextBox188)
+        Me.Panel3.Controls.Add(Me.TextBox187)
+        Me.Panel3.Controls.Add(Me.TextBox186)
+        Me.Panel3.Controls.Add(Me.TextBox185)
+        Me.Panel3.Controls.Add(Me.TextBox184)
+        Me.Panel3.Controls.Add(Me.TextBox183)
+        Me.Panel3.Controls.Add(Me.TextBox182)
+        Me.Panel3.Controls.Add(Me.TextBox181)
+        Me.Panel3.Controls.Add(Me.TextBox180)
+        Me.Panel3.Controls.Add(Me.TextBox179)
+        Me.Panel3.Controls.Add(Me.TextBox178)
+        Me.Panel3.Controls.Add(Me.TextBox177)
+        Me.Panel3.Controls.Add(Me.TextBox176)
+        Me.Panel3.Controls.Add(Me.TextBox175)
+        Me.Panel3.Controls.Add(Me.TextBox174)
+        Me.Panel3.Controls.Add(Me.TextBox173)
+        Me.Panel3.Controls.Add(Me.TextBox172)
+        Me.Panel3.Controls.Add(Me.TextBox171)
+        Me.Panel3.Controls.Add(Me.TextBox170)
+        Me.Panel3.Controls.Add(Me.TextBox169)
+        Me.Panel3.Controls.Add(Me.TextBox168)
+        Me.Panel3.Controls.Add(Me.TextBox167)
+        Me.Panel3.Controls.Add(Me.TextBox166)
+        Me.Panel3.Controls.Add(Me.TextBox165)
+        Me.Panel3.Controls.Add(Me.TextBox164)
+        Me.Panel3.Controls.Add(Me.TextBox163)
+        Me.Panel3.Controls.Add(Me.TextBox162)
+        Me.Panel3.Controls.Add(Me.TextBox161)
+        Me.Panel3.Controls.Add(Me.TextBox160)
+        Me.Panel3.Controls.Add(Me.TextBox159)
+        Me.Panel3.Controls.Add(Me.TextBox158)
+        Me.Panel3.Controls.Add(Me.TextBox157)
+        Me.Panel3.Controls.Add(Me.TextBox156)
+        Me.Panel3.Controls.Add(Me.TextBox155)
+        Me.Panel3.Controls.Add(Me.TextBox154)
+        Me.Panel3.Controls.Add(Me.TextBox153)
+        Me.Panel3.Controls.Add(Me.TextBox152)
+        Me.Panel3.Controls.Add(Me.TextBox151)
+        Me.Panel3.Controls.Add(Me.TextBox150)
+        Me.Panel3.Controls.Add(Me.TextBox149)
+        Me.Panel3.Controls.Add(Me.TextBox148)
+        Me.Panel3.Controls.Add(Me.TextBox147)
+        Me.Panel3.Controls.Add(Me.TextBox146)
+        Me.Panel3.Controls.Add(Me.TextBox145)
+        Me.Panel3.Controls.Add(Me.TextBox144)
+        Me.Panel3.Controls.Add(Me.TextBox143)
+        Me.Panel3.Controls.Add(Me.TextBox142)
+        Me.Panel3.Controls.Add(Me.TextBox141)
+        Me.Panel3.Controls.Add(Me.TextBox140)
+        Me.Panel3.Controls.Add(Me.TextBox139)
+        Me.Panel3.Controls.Add(Me.TextBox138)
+        Me.Panel3.Controls.Add(Me.TextBox137)
+        Me.Panel3.Controls.Add(Me.TextBox136)
+        Me.Panel3.Controls.Add(Me.TextBox135)
+        Me.Panel3.Controls.Add(Me.TextBox134)
+        Me.Panel3.Controls.Add(Me.TextBox133)
+        Me.Panel3.Controls.Add(Me.TextBox132)
+        Me.Panel3.Controls.Add(Me.TextBox131)
+        Me.Panel3.Controls.Add(Me.TextBox130)
+        Me.Panel3.Controls.Add(Me.TextBox129)
+        Me.Panel3.Controls.Add(Me.TextBox128)
+        Me.Panel3.Controls.Add(Me.TextBox127)
+        Me.Panel3.Controls.Add(Me.TextBox126)
+        Me.Panel3.Controls.Add(Me.TextBox125)
+        Me.Panel3.Controls.Add(Me.TextBox124)
+        Me.Panel3.Controls.Add(Me.TextBox123)
+        Me.Panel3.Controls.Add(Me.TextBox122)
+        Me.Panel3.Controls.Add(Me.TextBox121)
+        Me.Panel3.Controls.Add(Me.TextBox120)
+        Me.Panel3.Controls.Add(Me.TextBox119)
+        Me.Panel3.Controls.Add(Me.TextBox118)
+        Me.Panel3.Controls.Add(Me.TextBox117)
+        Me.Panel3.Controls.Add(Me.TextBox116)
+        Me.Panel3.Controls.Add(Me.TextBox115)
+        Me.Panel3.Controls.Add(Me.TextBox114)
+        Me.Panel3.Controls.Add(Me.TextBox113)
+        Me.Panel3.Controls.Add(Me.TextBox112)
+        Me.Panel3.Controls.Add(Me.TextBox111)
+        Me.Panel3.Controls.Add(Me.TextBox110)
+        Me.Panel3.Controls.Add(Me.TextBox109)
+        Me.Panel3.Controls.Add(Me.TextBox108)
+        Me.Panel3.Controls.Add(Me.TextBox107)
+        Me.Panel3.Controls.Add(Me.TextBox106)
+        Me.Panel3.Controls.Add(Me.TextBox105)
+        Me.Panel3.Controls.Add(Me.TextBox104)
+        Me.Panel3.Controls.Add(Me.TextBox103)
+        Me.Panel3.Controls.Add(Me.TextBox102)
+        Me.Panel3.Controls.Add(Me.TextBox101)
+        Me.Panel3.Controls.Add(Me.TextBox100)
+        Me.Panel3.Controls.Add(Me.TextBox99)
+        Me.Panel3.Controls.Add(Me.TextBox98)
+        Me.Panel3.Controls.Add(Me.TextBox97)
+        Me.Panel3.Controls.Add(Me.TextBox96)
+        Me.Panel3.Controls.Add(Me.TextBox95)
+        Me.Panel3.Controls.Add(Me.TextBox94)
+        Me.Panel3.Controls.Add(Me.TextBox93)
+        Me.Panel3.Controls.Add(Me.TextBox92)
+        Me.Panel3.Controls.Add(Me.TextBox91)
+        Me.Panel3.Controls.Add(Me.TextBox90)
+        Me.Panel3.Controls.Add(Me.TextBox89)
+        Me.Panel3.Controls.Add(Me.TextBox88)
+        Me.Panel3.Controls.Add(Me.TextBox87)
+        Me.Panel3.Controls.Add(Me.TextBox86)
+        Me.Panel3.Controls.Add(Me.TextBox85)
+        Me.Panel3.Controls.Add(Me.TextBox84)
+        Me.Panel3.Controls.Add(Me.TextBox83)
+        Me.Panel3.Controls.Add(Me.TextBox82)
+        Me.Panel3.Controls.Add(Me.TextBox81)
+        Me.Panel3.Controls.Add(Me.TextBox80)
+        Me.Panel3.Controls.Add(Me.TextBox79)
+        Me.Panel3.Controls.Add(Me.TextBox78)
+        Me.Panel3.Controls.Add(Me.TextBox77)
+        Me.Panel3.Controls.Add(Me.TextBox59)
+        Me.Panel3.Controls.Add(Me.TextBox60)
+        Me.Panel3.Controls.Add(Me.TextBox61)
+        Me.Panel3.Controls.Add(Me.TextBox62)
+        Me.Panel3.Controls.Add(Me.TextBox63)
+        Me.Panel3.Controls.Add(Me.TextBox64)
+        Me.Panel3.Controls.Add(Me.TextBox65)
+        Me.Panel3.Controls.Add(Me.TextBox66)
+        Me.Panel3.Controls.Add(Me.TextBox68)
+        Me.Panel3.Controls.Add(Me.TextBox67)
+        Me.Panel3.Controls.Add(Me.C1PictureBox3)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel3.Location = New System.Drawing.Point(3, 3)
+        Me.Panel3.Name = global.Microsoft.VisualBasic.ChrW(11)
+        Me.Panel3.Size = New System.Drawing.Size(854, 654)
+        Me.Panel3.TabIndex = 0
+        '
+        'TextBox236
+        '
+        Me.TextBox236.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox236.Enabled = False
+        Me.TextBox236.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox236.ForeColor = System.Drawing.Color.Black
+        Me.TextBox236.Location = New System.Drawing.Point(632, 1004)
+        Me.TextBox236.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox236.MaxLength = 20
+        Me.TextBox236.Name = "TextBox236"
+        Me.TextBox236.Size = New System.Drawing.Size(167, 21)
+        Me.TextBox236.TabIndex = 572
+        Me.TextBox236.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox235
+        '
+        Me.TextBox235.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox235.Enabled = False
+        Me.TextBox235.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox235.ForeColor = System.Drawing.Color.Black
+        Me.TextBox235.Location = New System.Drawing.Point(681, 944)
+        Me.TextBox235.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox235.MaxLength = 20
+        Me.TextBox235.Name = "TextBox235"
+        Me.TextBox235.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox235.TabIndex = 571
+        Me.TextBox235.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox234
+        '
+        Me.TextBox234.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox234.Enabled = False
+        Me.TextBox234.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox234.ForeColor = System.Drawing.Color.Black
+        Me.TextBox234.Location = New System.Drawing.Point(681, 919)
+        Me.TextBox234.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox234.MaxLength = 20
+        Me.TextBox234.Name = "TextBox234"
+        Me.TextBox234.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox234.TabIndex = 570
+        Me.TextBox234.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox233
+        '
+        Me.TextBox233.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox233.Enabled = False
+        Me.TextBox233.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox233.ForeColor = System.Drawing.Color.Black
+        Me.TextBox233.Location = New System.Drawing.Point(681, 894)
+        Me.TextBox233.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox233.MaxLength = 20
+        Me.TextBox233.Name = "TextBox233"
+        Me.TextBox233.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox233.TabIndex = 569
+        Me.TextBox233.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox232
+        '
+        Me.TextBox232.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox232.Enabled = False
+        Me.TextBox232.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox232.ForeColor = System.Drawing.Color.Black
+        Me.TextBox232.Location = New System.Drawing.Point(681, 869)
+        Me.TextBox232.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox232.MaxLength = 20
+        Me.TextBox232.Name = "TextBox232"
+        Me.TextBox232.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox232.TabIndex = 568
+        Me.TextBox232.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox231
+        '
+        Me.TextBox231.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox231.Enabled = False
+        Me.TextBox231.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox231.ForeColor = System.Drawing.Color.Black
+        Me.TextBox231.Location = New System.Drawing.Point(681, 844)
+        Me.TextBox231.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox231.MaxLength = 20
+        Me.TextBox231.Name = "TextBox231"
+        Me.TextBox231.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox231.TabIndex = 567
+        Me.TextBox231.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox230
+        '
+        Me.TextBox230.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox230.Enabled = False
+        Me.TextBox230.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox230.ForeColor = System.Drawing.Color.Black
+        Me.TextBox230.Location = New System.Drawing.Point(681, 819)
+        Me.TextBox230.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox230.MaxLength = 20
+        Me.TextBox230.Name = "TextBox230"
+        Me.TextBox230.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox230.TabIndex = 566
+        Me.TextBox230.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox229
+        '
+        Me.TextBox229.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox229.Enabled = False
+        Me.TextBox229.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox229.ForeColor = System.Drawing.Color.Black
+        Me.TextBox229.Location = New System.Drawing.Point(681, 794)
+        Me.TextBox229.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox229.MaxLength = 20
+        Me.TextBox229.Name = "TextBox229"
+        Me.TextBox229.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox229.TabIndex = 565
+        Me.TextBox229.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox228
+        '
+        Me.TextBox228.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox228.Enabled = False
+        Me.TextBox228.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox228.ForeColor = System.Drawing.Color.Black
+        Me.TextBox228.Location = New System.Drawing.Point(681, 769)
+        Me.TextBox228.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox228.MaxLength = 20
+        Me.TextBox228.Name = "TextBox228"
+        Me.TextBox228.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox228.TabIndex = 564
+        Me.TextBox228.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox227
+        '
+        Me.TextBox227.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox227.Enabled = False
+        Me.TextBox227.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox227.ForeColor = System.Drawing.Color.Black
+        Me.TextBox227.Location = New System.Drawing.Point(681, 744)
+        Me.TextBox227.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox227.MaxLength = 20
+        Me.TextBox227.Name = "TextBox227"
+        Me.TextBox227.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox227.TabIndex = 563
+        Me.TextBox227.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox226
+        '
+        Me.TextBox226.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox226.Enabled = False
+        Me.TextBox226.Font = New System.Drawing.Font("ＭＳ 明朝", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox226.ForeColor = System.Drawing.Color.Black
+        Me.TextBox226.Location = New System.Drawing.Point(681, 719)
+        Me.TextBox226.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox226.MaxLength = 20
+        Me.TextBox226.Name = "TextBox226"
+        Me.TextBox226.Size = New System.Drawing.Size(118, 21)
+        Me.TextBox226.TabIndex = 562
+        Me.TextBox226.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox225
+        '
+        Me.TextBox225.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox225.Enabled = False
+    End Sub
+
+End Class

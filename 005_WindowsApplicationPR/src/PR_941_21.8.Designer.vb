@@ -1,0 +1,59 @@
+Partial Class PR_941_21
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents TextBox65 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox64 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox63 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox62 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox61 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox60 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox59 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox58 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox57 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox56 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox55 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox54 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox53 As System.Windows.Forms.TextBox
+    Friend WithEvents C1PictureBox3 As C1.Win.C1Input.C1PictureBox
+    Friend WithEvents TextBox154 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox155 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox156 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox157 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox158 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox159 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox160 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButton5 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton6 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton7 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton8 As System.Windows.Forms.RadioButton
+    Friend WithEvents TextBox153 As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButton9 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton10 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton12 As System.Windows.Forms.RadioButton
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox168 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox166 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox167 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox164 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox165 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox162 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox163 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox161 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox169 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox170 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox171 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox172 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox173 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox174 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox175 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox176 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox179 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox178 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox177 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox183 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox182 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox181 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox180 As System.Windows.Forms.TextBox
+
+End Class

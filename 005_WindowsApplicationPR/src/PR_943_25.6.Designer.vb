@@ -1,0 +1,835 @@
+Partial Class PR_943_25
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponentPart6()
+
+        'TextBox69
+        '
+        Me.TextBox69.MaxLength = 20
+        Me.TextBox69.Name = "TextBox69"
+        Me.TextBox69.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox69.TabIndex = 624
+        Me.TextBox69.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox70
+        '
+        Me.TextBox70.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox70.Enabled = False
+        Me.TextBox70.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox70.ForeColor = System.Drawing.Color.Black
+        Me.TextBox70.Location = New System.Drawing.Point(191, 232)
+        Me.TextBox70.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox70.MaxLength = 20
+        Me.TextBox70.Name = "TextBox70"
+        Me.TextBox70.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox70.TabIndex = 623
+        Me.TextBox70.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox71
+        '
+        Me.TextBox71.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox71.Enabled = False
+        Me.TextBox71.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox71.ForeColor = System.Drawing.Color.Black
+        Me.TextBox71.Location = New System.Drawing.Point(191, 249)
+        Me.TextBox71.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox71.MaxLength = 20
+        Me.TextBox71.Name = "TextBox71"
+        Me.TextBox71.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox71.TabIndex = 622
+        Me.TextBox71.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox72
+        '
+        Me.TextBox72.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox72.Enabled = False
+        Me.TextBox72.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox72.ForeColor = System.Drawing.Color.Black
+        Me.TextBox72.Location = New System.Drawing.Point(191, 266)
+        Me.TextBox72.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox72.MaxLength = 20
+        Me.TextBox72.Name = "TextBox72"
+        Me.TextBox72.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox72.TabIndex = 621
+        Me.TextBox72.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox73
+        '
+        Me.TextBox73.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox73.Enabled = False
+        Me.TextBox73.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox73.ForeColor = System.Drawing.Color.Black
+        Me.TextBox73.Location = New System.Drawing.Point(191, 283)
+        Me.TextBox73.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox73.MaxLength = 20
+        Me.TextBox73.Name = "TextBox73"
+        Me.TextBox73.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox73.TabIndex = 620
+        Me.TextBox73.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox74
+        '
+        Me.TextBox74.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox74.Enabled = False
+        Me.TextBox74.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox74.ForeColor = System.Drawing.Color.Black
+        Me.TextBox74.Location = New System.Drawing.Point(191, 300)
+        Me.TextBox74.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox74.MaxLength = 20
+        Me.TextBox74.Name = "TextBox74"
+        Me.TextBox74.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox74.TabIndex = 619
+        Me.TextBox74.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox75
+        '
+        Me.TextBox75.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox75.Enabled = False
+        Me.TextBox75.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox75.ForeColor = System.Drawing.Color.Black
+        Me.TextBox75.Location = New System.Drawing.Point(191, 317)
+        Me.TextBox75.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox75.MaxLength = 20
+        Me.TextBox75.Name = "TextBox75"
+        Me.TextBox75.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox75.TabIndex = 618
+        Me.TextBox75.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox76
+        '
+        Me.TextBox76.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox76.Enabled = False
+        Me.TextBox76.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox76.ForeColor = System.Drawing.Color.Black
+        Me.TextBox76.Location = New System.Drawing.Point(191, 334)
+        Me.TextBox76.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox76.MaxLength = 20
+        Me.TextBox76.Name = "TextBox76"
+        Me.TextBox76.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox76.TabIndex = 617
+        Me.TextBox76.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox77
+        '
+        Me.TextBox77.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox77.Enabled = False
+        Me.TextBox77.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox77.ForeColor = System.Drawing.Color.Black
+        Me.TextBox77.Location = New System.Drawing.Point(191, 351)
+        Me.TextBox77.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox77.MaxLength = 20
+        Me.TextBox77.Name = "TextBox77"
+        Me.TextBox77.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox77.TabIndex = 616
+        Me.TextBox77.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox78
+        '
+        Me.TextBox78.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox78.Enabled = False
+        Me.TextBox78.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox78.ForeColor = System.Drawing.Color.Black
+        Me.TextBox78.Location = New System.Drawing.Point(191, 368)
+        Me.TextBox78.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox78.MaxLength = 20
+        Me.TextBox78.Name = "TextBox78"
+        Me.TextBox78.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox78.TabIndex = 615
+        Me.TextBox78.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox79
+        '
+        Me.TextBox79.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox79.Enabled = False
+        Me.TextBox79.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox79.ForeColor = System.Drawing.Color.Black
+        Me.TextBox79.Location = New System.Drawing.Point(191, 385)
+        Me.TextBox79.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox79.MaxLength = 20
+        Me.TextBox79.Name = "TextBox79"
+        Me.TextBox79.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox79.TabIndex = 614
+        Me.TextBox79.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox80
+        '
+        Me.TextBox80.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox80.Enabled = False
+        Me.TextBox80.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox80.ForeColor = System.Drawing.Color.Black
+        Me.TextBox80.Location = New System.Drawing.Point(191, 402)
+        Me.TextBox80.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox80.MaxLength = 20
+        Me.TextBox80.Name = "TextBox80"
+        Me.TextBox80.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox80.TabIndex = 613
+        Me.TextBox80.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox81
+        '
+        Me.TextBox81.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox81.Enabled = False
+        Me.TextBox81.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox81.ForeColor = System.Drawing.Color.Black
+        Me.TextBox81.Location = New System.Drawing.Point(191, 419)
+        Me.TextBox81.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox81.MaxLength = 20
+        Me.TextBox81.Name = "TextBox81"
+        Me.TextBox81.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox81.TabIndex = 612
+        Me.TextBox81.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox82
+        '
+        Me.TextBox82.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox82.Enabled = False
+        Me.TextBox82.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox82.ForeColor = System.Drawing.Color.Black
+        Me.TextBox82.Location = New System.Drawing.Point(191, 436)
+        Me.TextBox82.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox82.MaxLength = 20
+        Me.TextBox82.Name = "TextBox82"
+        Me.TextBox82.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox82.TabIndex = 611
+        Me.TextBox82.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox83
+        '
+        Me.TextBox83.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox83.Enabled = False
+        Me.TextBox83.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox83.ForeColor = System.Drawing.Color.Black
+        Me.TextBox83.Location = New System.Drawing.Point(191, 453)
+        Me.TextBox83.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox83.MaxLength = 20
+        Me.TextBox83.Name = "TextBox83"
+        Me.TextBox83.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox83.TabIndex = 610
+        Me.TextBox83.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox68
+        '
+        Me.TextBox68.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox68.Enabled = False
+        Me.TextBox68.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox68.ForeColor = System.Drawing.Color.Black
+        Me.TextBox68.Location = New System.Drawing.Point(71, 453)
+        Me.TextBox68.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox68.MaxLength = 20
+        Me.TextBox68.Name = "TextBox68"
+        Me.TextBox68.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox68.TabIndex = 609
+        Me.TextBox68.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox67
+        '
+        Me.TextBox67.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox67.Enabled = False
+        Me.TextBox67.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox67.ForeColor = System.Drawing.Color.Black
+        Me.TextBox67.Location = New System.Drawing.Point(71, 436)
+        Me.TextBox67.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox67.MaxLength = 20
+        Me.TextBox67.Name = "TextBox67"
+        Me.TextBox67.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox67.TabIndex = 608
+        Me.TextBox67.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox66
+        '
+        Me.TextBox66.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox66.Enabled = False
+        Me.TextBox66.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox66.ForeColor = System.Drawing.Color.Black
+        Me.TextBox66.Location = New System.Drawing.Point(71, 419)
+        Me.TextBox66.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox66.MaxLength = 20
+        Me.TextBox66.Name = "TextBox66"
+        Me.TextBox66.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox66.TabIndex = 607
+        Me.TextBox66.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox65
+        '
+        Me.TextBox65.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox65.Enabled = False
+        Me.TextBox65.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox65.ForeColor = System.Drawing.Color.Black
+        Me.TextBox65.Location = New System.Drawing.Point(71, 402)
+        Me.TextBox65.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox65.MaxLength = 20
+        Me.TextBox65.Name = "TextBox65"
+        Me.TextBox65.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox65.TabIndex = 606
+        Me.TextBox65.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox64
+        '
+        Me.TextBox64.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox64.Enabled = False
+        Me.TextBox64.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox64.ForeColor = System.Drawing.Color.Black
+        Me.TextBox64.Location = New System.Drawing.Point(71, 385)
+        Me.TextBox64.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox64.MaxLength = 20
+        Me.TextBox64.Name = "TextBox64"
+        Me.TextBox64.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox64.TabIndex = 605
+        Me.TextBox64.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox63
+        '
+        Me.TextBox63.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox63.Enabled = False
+        Me.TextBox63.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox63.ForeColor = System.Drawing.Color.Black
+        Me.TextBox63.Location = New System.Drawing.Point(71, 368)
+        Me.TextBox63.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox63.MaxLength = 20
+        Me.TextBox63.Name = "TextBox63"
+        Me.TextBox63.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox63.TabIndex = 604
+        Me.TextBox63.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox62
+        '
+        Me.TextBox62.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox62.Enabled = False
+        Me.TextBox62.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox62.ForeColor = System.Drawing.Color.Black
+        Me.TextBox62.Location = New System.Drawing.Point(71, 351)
+        Me.TextBox62.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox62.MaxLength = 20
+        Me.TextBox62.Name = "TextBox62"
+        Me.TextBox62.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox62.TabIndex = 603
+        Me.TextBox62.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox61
+        '
+        Me.TextBox61.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox61.Enabled = False
+        Me.TextBox61.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox61.ForeColor = System.Drawing.Color.Black
+        Me.TextBox61.Location = New System.Drawing.Point(71, 334)
+        Me.TextBox61.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox61.MaxLength = 20
+        Me.TextBox61.Name = "TextBox61"
+        Me.TextBox61.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox61.TabIndex = 602
+        Me.TextBox61.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox60
+        '
+        Me.TextBox60.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox60.Enabled = False
+        Me.TextBox60.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox60.ForeColor = System.Drawing.Color.Black
+        Me.TextBox60.Location = New System.Drawing.Point(71, 317)
+        Me.TextBox60.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox60.MaxLength = 20
+        Me.TextBox60.Name = "TextBox60"
+        Me.TextBox60.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox60.TabIndex = 601
+        Me.TextBox60.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox59
+        '
+        Me.TextBox59.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox59.Enabled = False
+        Me.TextBox59.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox59.ForeColor = System.Drawing.Color.Black
+        Me.TextBox59.Location = New System.Drawing.Point(71, 300)
+        Me.TextBox59.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox59.MaxLength = 20
+        Me.TextBox59.Name = "TextBox59"
+        Me.TextBox59.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox59.TabIndex = 600
+        Me.TextBox59.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox58
+        '
+        Me.TextBox58.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox58.Enabled = False
+        Me.TextBox58.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox58.ForeColor = System.Drawing.Color.Black
+        Me.TextBox58.Location = New System.Drawing.Point(71, 283)
+        Me.TextBox58.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox58.MaxLength = 20
+        Me.TextBox58.Name = "TextBox58"
+        Me.TextBox58.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox58.TabIndex = 599
+        Me.TextBox58.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox57
+        '
+        Me.TextBox57.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox57.Enabled = False
+        Me.TextBox57.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox57.ForeColor = System.Drawing.Color.Black
+        Me.TextBox57.Location = New System.Drawing.Point(71, 266)
+        Me.TextBox57.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox57.MaxLength = 20
+        Me.TextBox57.Name = "TextBox57"
+        Me.TextBox57.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox57.TabIndex = 598
+        Me.TextBox57.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox56
+        '
+        Me.TextBox56.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox56.Enabled = False
+        Me.TextBox56.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox56.ForeColor = System.Drawing.Color.Black
+        Me.TextBox56.Location = New System.Drawing.Point(71, 249)
+        Me.TextBox56.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox56.MaxLength = 20
+        Me.TextBox56.Name = "TextBox56"
+        Me.TextBox56.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox56.TabIndex = 597
+        Me.TextBox56.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox55
+        '
+        Me.TextBox55.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox55.Enabled = False
+        Me.TextBox55.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox55.ForeColor = System.Drawing.Color.Black
+        Me.TextBox55.Location = New System.Drawing.Point(71, 232)
+        Me.TextBox55.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox55.MaxLength = 20
+        Me.TextBox55.Name = "TextBox55"
+        Me.TextBox55.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox55.TabIndex = 596
+        Me.TextBox55.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox54
+        '
+        Me.TextBox54.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox54.Enabled = False
+        Me.TextBox54.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox54.ForeColor = System.Drawing.Color.Black
+        Me.TextBox54.Location = New System.Drawing.Point(71, 215)
+        Me.TextBox54.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox54.MaxLength = 20
+        Me.TextBox54.Name = "TextBox54"
+        Me.TextBox54.Size = New System.Drawing.Size(101, 17)
+        Me.TextBox54.TabIndex = 595
+        Me.TextBox54.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox53
+        '
+        Me.TextBox53.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox53.Enabled = False
+        Me.TextBox53.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox53.ForeColor = System.Drawing.Color.Black
+        Me.TextBox53.Location = New System.Drawing.Point(761, 84)
+        Me.TextBox53.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox53.MaxLength = 1
+        Me.TextBox53.Name = "TextBox53"
+        Me.TextBox53.Size = New System.Drawing.Size(21, 18)
+        Me.TextBox53.TabIndex = 594
+        Me.TextBox53.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox52
+        '
+        Me.TextBox52.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox52.Enabled = False
+        Me.TextBox52.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox52.ForeColor = System.Drawing.Color.Black
+        Me.TextBox52.Location = New System.Drawing.Point(740, 84)
+        Me.TextBox52.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox52.MaxLength = 1
+        Me.TextBox52.Name = "TextBox52"
+        Me.TextBox52.Size = New System.Drawing.Size(21, 18)
+        Me.TextBox52.TabIndex = 593
+        Me.TextBox52.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox51
+        '
+        Me.TextBox51.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox51.Enabled = False
+        Me.TextBox51.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox51.ForeColor = System.Drawing.Color.Black
+        Me.TextBox51.Location = New System.Drawing.Point(719, 84)
+        Me.TextBox51.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox51.MaxLength = 1
+        Me.TextBox51.Name = "TextBox51"
+        Me.TextBox51.Size = New System.Drawing.Size(21, 18)
+        Me.TextBox51.TabIndex = 592
+        Me.TextBox51.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox50
+        '
+        Me.TextBox50.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox50.Enabled = False
+        Me.TextBox50.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox50.ForeColor = System.Drawing.Color.Black
+        Me.TextBox50.Location = New System.Drawing.Point(698, 84)
+        Me.TextBox50.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox50.MaxLength = 1
+        Me.TextBox50.Name = "TextBox50"
+        Me.TextBox50.Size = New System.Drawing.Size(21, 18)
+        Me.TextBox50.TabIndex = 591
+        Me.TextBox50.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox49
+        '
+        Me.TextBox49.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox49.Enabled = False
+        Me.TextBox49.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox49.ForeColor = System.Drawing.Color.Black
+        Me.TextBox49.Location = New System.Drawing.Point(559, 133)
+        Me.TextBox49.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox49.MaxLength = 0
+        Me.TextBox49.Name = "TextBox49"
+        Me.TextBox49.Size = New System.Drawing.Size(196, 18)
+        Me.TextBox49.TabIndex = 590
+        '
+        'TextBox48
+        '
+        Me.TextBox48.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox48.Enabled = False
+        Me.TextBox48.Font = New System.Drawing.Font("Tahoma", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox48.ForeColor = System.Drawing.Color.Black
+        Me.TextBox48.Location = New System.Drawing.Point(51, 133)
+        Me.TextBox48.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox48.MaxLength = 0
+        Me.TextBox48.Name = "TextBox48"
+        Me.TextBox48.Size = New System.Drawing.Size(500, 18)
+        Me.TextBox48.TabIndex = 589
+        '
+        'C1PictureBox5
+        '
+        Me.C1PictureBox5.BackgroundImage = My.Resources.Resources._24_f943a_1
+        Me.C1PictureBox5.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.C1PictureBox5.Dock = System.Windows.Forms.DockStyle.Top
+        Me.C1PictureBox5.Location = New System.Drawing.Point(0, 0)
+        Me.C1PictureBox5.Name = "C1PictureBox5"
+        Me.C1PictureBox5.Size = New System.Drawing.Size(843, 1100)
+        Me.C1PictureBox5.TabIndex = 6
+        Me.C1PictureBox5.TabStop = False
+        '
+        'TabPage6
+        '
+        Me.TabPage6.AutoScroll = True
+        Me.TabPage6.Controls.Add(Me.Panel6)
+        Me.TabPage6.Location = New System.Drawing.Point(4, 24)
+        Me.TabPage6.Name = "TabPage6"
+        Me.TabPage6.Size = New System.Drawing.Size(860, 660)
+        Me.TabPage6.TabIndex = 4
+        Me.TabPage6.Text = "V.START_IFJE_ANAGRAFICA_DIP"
+        Me.TabPage6.UseVisualStyleBackColor = True
+        '
+        'Panel6
+        '
+        Me.Panel6.AutoScroll = True
+        Me.Panel6.Controls.Add(Me.TextBox440)
+        Me.Panel6.Controls.Add(Me.TextBox439)
+        Me.Panel6.Controls.Add(Me.TextBox438)
+        Me.Panel6.Controls.Add(Me.TextBox437)
+        Me.Panel6.Controls.Add(Me.TextBox436)
+        Me.Panel6.Controls.Add(Me.TextBox435)
+        Me.Panel6.Controls.Add(Me.TextBox434)
+        Me.Panel6.Controls.Add(Me.TextBox397)
+        Me.Panel6.Controls.Add(Me.TextBox413)
+        Me.Panel6.Controls.Add(Me.TextBox414)
+        Me.Panel6.Controls.Add(Me.TextBox415)
+        Me.Panel6.Controls.Add(Me.TextBox416)
+        Me.Panel6.Controls.Add(Me.TextBox417)
+        Me.Panel6.Controls.Add(Me.TextBox418)
+        Me.Panel6.Controls.Add(Me.TextBox419)
+        Me.Panel6.Controls.Add(Me.TextBox420)
+        Me.Panel6.Controls.Add(Me.TextBox421)
+        Me.Panel6.Controls.Add(Me.TextBox422)
+        Me.Panel6.Controls.Add(Me.TextBox423)
+        Me.Panel6.Controls.Add(Me.TextBox424)
+        Me.Panel6.Controls.Add(Me.TextBox425)
+        Me.Panel6.Controls.Add(Me.TextBox426)
+        Me.Panel6.Controls.Add(Me.TextBox427)
+        Me.Panel6.Controls.Add(Me.TextBox398)
+        Me.Panel6.Controls.Add(Me.TextBox399)
+        Me.Panel6.Controls.Add(Me.TextBox400)
+        Me.Panel6.Controls.Add(Me.TextBox401)
+        Me.Panel6.Controls.Add(Me.TextBox402)
+        Me.Panel6.Controls.Add(Me.TextBox403)
+        Me.Panel6.Controls.Add(Me.TextBox404)
+        Me.Panel6.Controls.Add(Me.TextBox405)
+        Me.Panel6.Controls.Add(Me.TextBox406)
+        Me.Panel6.Controls.Add(Me.TextBox407)
+        Me.Panel6.Controls.Add(Me.TextBox408)
+        Me.Panel6.Controls.Add(Me.TextBox409)
+        Me.Panel6.Controls.Add(Me.TextBox410)
+        Me.Panel6.Controls.Add(Me.TextBox411)
+        Me.Panel6.Controls.Add(Me.TextBox412)
+        Me.Panel6.Controls.Add(Me.TextBox382)
+        Me.Panel6.Controls.Add(Me.TextBox383)
+        Me.Panel6.Controls.Add(Me.TextBox384)
+        Me.Panel6.Controls.Add(Me.TextBox385)
+        Me.Panel6.Controls.Add(Me.TextBox386)
+        Me.Panel6.Controls.Add(Me.TextBox387)
+        Me.Panel6.Controls.Add(Me.TextBox388)
+        Me.Panel6.Controls.Add(Me.TextBox389)
+        Me.Panel6.Controls.Add(Me.TextBox390)
+        Me.Panel6.Controls.Add(Me.TextBox391)
+        Me.Panel6.Controls.Add(Me.TextBox392)
+        Me.Panel6.Controls.Add(Me.TextBox393)
+        Me.Panel6.Controls.Add(Me.TextBox394)
+        Me.Panel6.Controls.Add(Me.TextBox395)
+        Me.Panel6.Controls.Add(Me.TextBox396)
+        Me.Panel6.Controls.Add(Me.TextBox367)
+        Me.Panel6.Controls.Add(Me.TextBox368)
+        Me.Panel6.Controls.Add(Me.TextBox369)
+        Me.Panel6.Controls.Add(Me.TextBox370)
+        Me.Panel6.Controls.Add(Me.TextBox371)
+        Me.Panel6.Controls.Add(Me.TextBox372)
+        Me.Panel6.Controls.Add(Me.TextBox373)
+        Me.Panel6.Controls.Add(Me.TextBox374)
+        Me.Panel6.Controls.Add(Me.TextBox375)
+        Me.Panel6.Controls.Add(Me.TextBox376)
+        Me.Panel6.Controls.Add(Me.TextBox377)
+        Me.Panel6.Controls.Add(Me.TextBox378)
+        Me.Panel6.Controls.Add(Me.TextBox379)
+        Me.Panel6.Controls.Add(Me.TextBox380)
+        Me.Panel6.Controls.Add(Me.TextBox381)
+        Me.Panel6.Controls.Add(Me.TextBox351)
+        Me.Panel6.Controls.Add(Me.TextBox352)
+        Me.Panel6.Controls.Add(Me.TextBox353)
+        Me.Panel6.Controls.Add(Me.TextBox354)
+        Me.Panel6.Controls.Add(Me.TextBox355)
+        Me.Panel6.Controls.Add(Me.TextBox356)
+        Me.Panel6.Controls.Add(Me.TextBox357)
+        Me.Panel6.Controls.Add(Me.TextBox358)
+        Me.Panel6.Controls.Add(Me.TextBox359)
+        Me.Panel6.Controls.Add(Me.TextBox360)
+        Me.Panel6.Controls.Add(Me.TextBox361)
+        Me.Panel6.Controls.Add(Me.TextBox362)
+        Me.Panel6.Controls.Add(Me.TextBox363)
+        Me.Panel6.Controls.Add(Me.TextBox364)
+        Me.Panel6.Controls.Add(Me.TextBox365)
+        Me.Panel6.Controls.Add(Me.TextBox366)
+        Me.Panel6.Controls.Add(Me.TextBox336)
+        Me.Panel6.Controls.Add(Me.TextBox337)
+        Me.Panel6.Controls.Add(Me.TextBox338)
+        Me.Panel6.Controls.Add(Me.TextBox339)
+        Me.Panel6.Controls.Add(Me.TextBox340)
+        Me.Panel6.Controls.Add(Me.TextBox341)
+        Me.Panel6.Controls.Add(Me.TextBox342)
+        Me.Panel6.Controls.Add(Me.TextBox343)
+        Me.Panel6.Controls.Add(Me.TextBox344)
+        Me.Panel6.Controls.Add(Me.TextBox345)
+        Me.Panel6.Controls.Add(Me.TextBox346)
+        Me.Panel6.Controls.Add(Me.TextBox347)
+        Me.Panel6.Controls.Add(Me.TextBox348)
+        Me.Panel6.Controls.Add(Me.TextBox349)
+        Me.Panel6.Controls.Add(Me.TextBox350)
+        Me.Panel6.Controls.Add(Me.TextBox321)
+        Me.Panel6.Controls.Add(Me.TextBox322)
+        Me.Panel6.Controls.Add(Me.TextBox323)
+        Me.Panel6.Controls.Add(Me.TextBox324)
+        Me.Panel6.Controls.Add(Me.TextBox325)
+        Me.Panel6.Controls.Add(Me.TextBox326)
+        Me.Panel6.Controls.Add(Me.TextBox327)
+        Me.Panel6.Controls.Add(Me.TextBox328)
+        Me.Panel6.Controls.Add(Me.TextBox329)
+        Me.Panel6.Controls.Add(Me.TextBox330)
+        Me.Panel6.Controls.Add(Me.TextBox331)
+        Me.Panel6.Controls.Add(Me.TextBox332)
+        Me.Panel6.Controls.Add(Me.TextBox333)
+        Me.Panel6.Controls.Add(Me.TextBox334)
+        Me.Panel6.Controls.Add(Me.TextBox335)
+        Me.Panel6.Controls.Add(Me.TextBox306)
+        Me.Panel6.Controls.Add(Me.TextBox307)
+        Me.Panel6.Controls.Add(Me.TextBox308)
+        Me.Panel6.Controls.Add(Me.TextBox309)
+        Me.Panel6.Controls.Add(Me.TextBox310)
+        Me.Panel6.Controls.Add(Me.TextBox311)
+        Me.Panel6.Controls.Add(Me.TextBox312)
+        Me.Panel6.Controls.Add(Me.TextBox313)
+        Me.Panel6.Controls.Add(Me.TextBox314)
+        Me.Panel6.Controls.Add(Me.TextBox315)
+        Me.Panel6.Controls.Add(Me.TextBox316)
+        Me.Panel6.Controls.Add(Me.TextBox317)
+        Me.Panel6.Controls.Add(Me.TextBox318)
+        Me.Panel6.Controls.Add(Me.TextBox319)
+        Me.Panel6.Controls.Add(Me.TextBox320)
+        Me.Panel6.Controls.Add(Me.TextBox290)
+        Me.Panel6.Controls.Add(Me.TextBox291)
+        Me.Panel6.Controls.Add(Me.TextBox292)
+        Me.Panel6.Controls.Add(Me.TextBox293)
+        Me.Panel6.Controls.Add(Me.TextBox294)
+        Me.Panel6.Controls.Add(Me.TextBox295)
+        Me.Panel6.Controls.Add(Me.TextBox296)
+        Me.Panel6.Controls.Add(Me.TextBox297)
+        Me.Panel6.Controls.Add(Me.TextBox298)
+        Me.Panel6.Controls.Add(Me.TextBox299)
+        Me.Panel6.Controls.Add(Me.TextBox300)
+        Me.Panel6.Controls.Add(Me.TextBox301)
+        Me.Panel6.Controls.Add(Me.TextBox302)
+        Me.Panel6.Controls.Add(Me.TextBox303)
+        Me.Panel6.Controls.Add(Me.TextBox304)
+        Me.Panel6.Controls.Add(Me.TextBox305)
+        Me.Panel6.Controls.Add(Me.TextBox275)
+        Me.Panel6.Controls.Add(Me.TextBox276)
+        Me.Panel6.Controls.Add(Me.TextBox277)
+        Me.Panel6.Controls.Add(Me.TextBox278)
+        Me.Panel6.Controls.Add(Me.TextBox279)
+        Me.Panel6.Controls.Add(Me.TextBox280)
+        Me.Panel6.Controls.Add(Me.TextBox281)
+        Me.Panel6.Controls.Add(Me.TextBox282)
+        Me.Panel6.Controls.Add(Me.TextBox283)
+        Me.Panel6.Controls.Add(Me.TextBox284)
+        Me.Panel6.Controls.Add(Me.TextBox285)
+        Me.Panel6.Controls.Add(Me.TextBox286)
+        Me.Panel6.Controls.Add(Me.TextBox287)
+        Me.Panel6.Controls.Add(Me.TextBox288)
+        Me.Panel6.Controls.Add(Me.TextBox289)
+        Me.Panel6.Controls.Add(Me.TextBox259)
+        Me.Panel6.Controls.Add(Me.TextBox260)
+        Me.Panel6.Controls.Add(Me.TextBox261)
+        Me.Panel6.Controls.Add(Me.TextBox262)
+        Me.Panel6.Controls.Add(Me.TextBox263)
+        Me.Panel6.Controls.Add(Me.TextBox264)
+        Me.Panel6.Controls.Add(Me.TextBox265)
+        Me.Panel6.Controls.Add(Me.TextBox266)
+        Me.Panel6.Controls.Add(Me.TextBox267)
+        Me.Panel6.Controls.Add(Me.TextBox268)
+        Me.Panel6.Controls.Add(Me.TextBox269)
+        Me.Panel6.Controls.Add(Me.TextBox270)
+        Me.Panel6.Controls.Add(Me.TextBox271)
+        Me.Panel6.Controls.Add(Me.TextBox272)
+        Me.Panel6.Controls.Add(Me.TextBox273)
+        Me.Panel6.Controls.Add(Me.TextBox274)
+        Me.Panel6.Controls.Add(Me.TextBox244)
+        Me.Panel6.Controls.Add(Me.TextBox245)
+        Me.Panel6.Controls.Add(Me.TextBox246)
+        Me.Panel6.Controls.Add(Me.TextBox247)
+        Me.Panel6.Controls.Add(Me.TextBox248)
+        Me.Panel6.Controls.Add(Me.TextBox249)
+        Me.Panel6.Controls.Add(Me.TextBox250)
+        Me.Panel6.Controls.Add(Me.TextBox251)
+        Me.Panel6.Controls.Add(Me.TextBox252)
+        Me.Panel6.Controls.Add(Me.TextBox253)
+        Me.Panel6.Controls.Add(Me.TextBox254)
+        Me.Panel6.Controls.Add(Me.TextBox255)
+        Me.Panel6.Controls.Add(Me.TextBox256)
+        Me.Panel6.Controls.Add(Me.TextBox257)
+        Me.Panel6.Controls.Add(Me.TextBox258)
+        Me.Panel6.Controls.Add(Me.C1PictureBox6)
+        Me.Panel6.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel6.Location = New System.Drawing.Point(0, 0)
+        Me.Panel6.Name = "Panel6"
+        Me.Panel6.Size = New System.Drawing.Size(860, 660)
+        Me.Panel6.TabIndex = 0
+        '
+        'TextBox440
+        '
+        Me.TextBox440.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox440.Enabled = False
+        Me.TextBox440.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox440.ForeColor = System.Drawing.Color.Black
+        Me.TextBox440.Location = New System.Drawing.Point(570, 683)
+        Me.TextBox440.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox440.MaxLength = 20
+        Me.TextBox440.Name = "TextBox440"
+        Me.TextBox440.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox440.TabIndex = 797
+        Me.TextBox440.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox439
+        '
+        Me.TextBox439.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox439.Enabled = False
+        Me.TextBox439.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox439.ForeColor = System.Drawing.Color.Black
+        Me.TextBox439.Location = New System.Drawing.Point(690, 670)
+        Me.TextBox439.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox439.MaxLength = 20
+        Me.TextBox439.Name = "TextBox439"
+        Me.TextBox439.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox439.TabIndex = 796
+        Me.TextBox439.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox438
+        '
+        Me.TextBox438.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox438.Enabled = False
+        Me.TextBox438.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox438.ForeColor = System.Drawing.Color.Black
+        Me.TextBox438.Location = New System.Drawing.Point(439, 670)
+        Me.TextBox438.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox438.MaxLength = 20
+        Me.TextBox438.Name = "TextBox438"
+        Me.TextBox438.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox438.TabIndex = 795
+        Me.TextBox438.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox437
+        '
+        Me.TextBox437.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox437.Enabled = False
+        Me.TextBox437.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox437.ForeColor = System.Drawing.Color.Black
+        Me.TextBox437.Location = New System.Drawing.Point(190, 670)
+        Me.TextBox437.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox437.MaxLength = 20
+        Me.TextBox437.Name = "TextBox437"
+        Me.TextBox437.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox437.TabIndex = 794
+        Me.TextBox437.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox436
+        '
+        Me.TextBox436.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox436.Enabled = False
+        Me.TextBox436.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox436.ForeColor = System.Drawing.Color.Black
+        Me.TextBox436.Location = New System.Drawing.Point(690, 353)
+        Me.TextBox436.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox436.MaxLength = 20
+        Me.TextBox436.Name = "TextBox436"
+        Me.TextBox436.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox436.TabIndex = 793
+        Me.TextBox436.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox435
+        '
+        Me.TextBox435.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox435.Enabled = False
+        Me.TextBox435.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox435.ForeColor = System.Drawing.Color.Black
+        Me.TextBox435.Location = New System.Drawing.Point(439, 353)
+        Me.TextBox435.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox435.MaxLength = 20
+        Me.TextBox435.Name = "TextBox435"
+        Me.TextBox435.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox435.TabIndex = 792
+        Me.TextBox435.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox434
+        '
+        Me.TextBox434.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox434.Enabled = False
+        Me.TextBox434.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox434.ForeColor = System.Drawing.Color.Black
+        Me.TextBox434.Location = New System.Drawing.Point(190, 353)
+        Me.TextBox434.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox434.MaxLength = 20
+        Me.TextBox434.Name = "TextBox434"
+        Me.TextBox434.Size = New System.Drawing.Size(111, 17)
+        Me.TextBox434.TabIndex = 791
+        Me.TextBox434.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'TextBox397
+        '
+        Me.TextBox397.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBox397.Enabled = False
+        Me.TextBox397.Font = New System.Drawing.Font("Tahoma", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox397.ForeColor = System.Drawing.Color.Black
+    End Sub
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class PR_944_21
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents ActPrint As C1.Win.C1Input.C1Button
+    Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents TextBox25 As TextBox
+    Friend WithEvents TextBox22 As TextBox
+    Friend WithEvents TextBox21 As TextBox
+    Friend WithEvents TextBox19 As TextBox
+    Friend WithEvents TextBox18 As TextBox
+    Friend WithEvents TextBox17 As TextBox
+    Friend WithEvents TextBox16 As TextBox
+    Friend WithEvents TextBox15 As TextBox
+    Friend WithEvents TextBox14 As TextBox
+    Friend WithEvents TextBox13 As TextBox
+    Friend WithEvents TextBox12 As TextBox
+    Friend WithEvents TextBox11 As TextBox
+    Friend WithEvents TextBox10 As TextBox
+    Friend WithEvents TextBox9 As TextBox
+    Friend WithEvents TextBox7 As TextBox
+    Friend WithEvents TextBox6 As TextBox
+    Friend WithEvents TextBox5 As TextBox
+    Friend WithEvents TextBox4 As TextBox
+    Friend WithEvents TextBox3 As TextBox
+    Friend WithEvents TextBox2 As TextBox
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents C1PictureBox1 As C1.Win.C1Input.C1PictureBox
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents CheckBox5 As CheckBox
+    Friend WithEvents CheckBox4 As CheckBox
+    Friend WithEvents TextBox30 As TextBox
+    Friend WithEvents TextBox29 As TextBox
+    Friend WithEvents C1PictureBox2 As C1.Win.C1Input.C1PictureBox
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents C1PictureBox4 As C1.Win.C1Input.C1PictureBox
+    Friend WithEvents TextBox56 As TextBox
+    Friend WithEvents TextBox55 As TextBox
+    Friend WithEvents TextBox54 As TextBox
+    Friend WithEvents TextBox53 As TextBox
+    Friend WithEvents TextBox24 As TextBox
+    Friend WithEvents TextBox23 As TextBox
+    Friend WithEvents TextBox20 As TextBox
+    Friend WithEvents TextBox8 As TextBox
+    Friend WithEvents TextBox69 As TextBox
+    Friend WithEvents TextBox66 As TextBox
+    Friend WithEvents TextBox67 As TextBox
+    Friend WithEvents TextBox68 As TextBox
+    Friend WithEvents TextBox63 As TextBox
+End Class

@@ -1,0 +1,234 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PR_LocalReport
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PR_LocalReport))
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.cmbState = New System.Windows.Forms.ComboBox
+        Me.C1DateEdit2 = New C1.Win.C1Input.C1DateEdit
+        Me.c1DateEdit1 = New C1.Win.C1Input.C1DateEdit
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.C1FlexGrid1 = New C1.Win.C1FlexGrid.C1FlexGrid
+        Me.ActCancel = New C1.Win.C1Input.C1Button
+        Me.ActOk = New C1.Win.C1Input.C1Button
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.C1DateEdit2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.c1DateEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1FlexGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.cmbState)
+        Me.GroupBox1.Controls.Add(Me.C1DateEdit2)
+        Me.GroupBox1.Controls.Add(Me.c1DateEdit1)
+        Me.GroupBox1.Controls.Add(Me.CheckBox1)
+        Me.GroupBox1.Controls.Add(Me.CheckBox2)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.C1FlexGrid1)
+        Me.GroupBox1.Location = New System.Drawing.Point(12, 12)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(902, 457)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.TabStop = False
+        '
+        'cmbState
+        '
+        Me.cmbState.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbState.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbState.FormattingEnabled = True
+        Me.cmbState.Location = New System.Drawing.Point(141, 75)
+        Me.cmbState.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmbState.Name = "cmbState"
+        Me.cmbState.Size = New System.Drawing.Size(111, 23)
+        Me.cmbState.TabIndex = 40
+        '
+        'C1DateEdit2
+        '
+        Me.C1DateEdit2.Calendar.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DateEdit2.FormatType = CType(18, C1.Win.C1Input.FormatTypeEnum)
+        Me.C1DateEdit2.Location = New System.Drawing.Point(141, 47)
+        Me.C1DateEdit2.Name = "C1DateEdit2"
+        Me.C1DateEdit2.Size = New System.Drawing.Size(150, 21)
+        Me.C1DateEdit2.TabIndex = 1
+        Me.C1DateEdit2.Tag = Nothing
+        Me.C1DateEdit2.VisualStyle = C1.Win.C1Input.VisualStyle.System
+        '
+        'c1DateEdit1
+        '
+        Me.c1DateEdit1.Calendar.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.c1DateEdit1.FormatType = CType(18, C1.Win.C1Input.FormatTypeEnum)
+        Me.c1DateEdit1.Location = New System.Drawing.Point(141, 20)
+        Me.c1DateEdit1.Name = "c1DateEdit1"
+        Me.c1DateEdit1.Size = New System.Drawing.Size(150, 21)
+        Me.c1DateEdit1.TabIndex = 0
+        Me.c1DateEdit1.Tag = Nothing
+        Me.c1DateEdit1.VisualStyle = C1.Win.C1Input.VisualStyle.System
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox1.Location = New System.Drawing.Point(7, 395)
+        Me.CheckBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Size = New System.Drawing.Size(235, 19)
+        Me.CheckBox1.TabIndex = 4
+        Me.CheckBox1.Text = "Use youe envelop number of return Address"
+        Me.CheckBox1.UseVisualStyleBackColor = False
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.AutoSize = True
+        Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox2.Location = New System.Drawing.Point(7, 422)
+        Me.CheckBox2.Margin = New System.Windows.Forms.Padding(4)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Size = New System.Drawing.Size(257, 19)
+        Me.CheckBox2.TabIndex = 5
+        Me.CheckBox2.Text = "Use if desire window envelop for return address"
+        Me.CheckBox2.UseVisualStyleBackColor = False
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Location = New System.Drawing.Point(23, 50)
+        Me.Label5.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(78, 15)
+        Me.Label5.TabIndex = 39
+        Me.Label5.Text = "End Quarter:"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Location = New System.Drawing.Point(20, 23)
+        Me.Label4.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(81, 15)
+        Me.Label4.TabIndex = 38
+        Me.Label4.Text = "Beg. Quarter:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Location = New System.Drawing.Point(42, 78)
+        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(59, 15)
+        Me.Label1.TabIndex = 35
+        Me.Label1.Text = "Location:"
+        '
+        'C1FlexGrid1
+        '
+        Me.C1FlexGrid1.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
+        Me.C1FlexGrid1.AllowEditing = False
+        Me.C1FlexGrid1.AllowFiltering = True
+        Me.C1FlexGrid1.AllowMerging = CType(7, C1.Win.C1FlexGrid.AllowMergingEnum)
+        Me.C1FlexGrid1.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.None
+        Me.C1FlexGrid1.AutoResize = True
+        Me.C1FlexGrid1.AutoSearch = C1.Win.C1FlexGrid.AutoSearchEnum.FromTop
+        Me.C1FlexGrid1.BackColor = System.Drawing.Color.White
+        Me.C1FlexGrid1.ColumnInfo = resources.GetString("C1FlexGrid1.ColumnInfo")
+        Me.C1FlexGrid1.ExtendLastCol = True
+        Me.C1FlexGrid1.Font = New System.Drawing.Font("Tahoma", 9.0!)
+        Me.C1FlexGrid1.Location = New System.Drawing.Point(7, 105)
+        Me.C1FlexGrid1.Name = "C1FlexGrid1"
+        Me.C1FlexGrid1.Rows.Count = 2
+        Me.C1FlexGrid1.Rows.DefaultSize = 20
+        Me.C1FlexGrid1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.C1FlexGrid1.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
+        Me.C1FlexGrid1.Size = New System.Drawing.Size(890, 283)
+        Me.C1FlexGrid1.StyleInfo = resources.GetString("C1FlexGrid1.StyleInfo")
+        Me.C1FlexGrid1.TabIndex = 3
+        '
+        'ActCancel
+        '
+        Me.ActCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ActCancel.Font = New System.Drawing.Font("Tahoma", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActCancel.Location = New System.Drawing.Point(804, 475)
+        Me.ActCancel.Name = "ActCancel"
+        Me.ActCancel.Size = New System.Drawing.Size(110, 35)
+        Me.ActCancel.TabIndex = 2
+        Me.ActCancel.Text = "Cancel"
+        Me.ActCancel.UseVisualStyleBackColor = True
+        '
+        'ActOk
+        '
+        Me.ActOk.Font = New System.Drawing.Font("Tahoma", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActOk.Location = New System.Drawing.Point(688, 475)
+        Me.ActOk.Name = "ActOk"
+        Me.ActOk.Size = New System.Drawing.Size(110, 35)
+        Me.ActOk.TabIndex = 1
+        Me.ActOk.Text = "OK"
+        Me.ActOk.UseVisualStyleBackColor = True
+        '
+        'PR_LocalReport
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.ActCancel
+        Me.CaptionFont = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.CausesValidation = False
+        Me.ClientSize = New System.Drawing.Size(926, 522)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.ActCancel)
+        Me.Controls.Add(Me.ActOk)
+        Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "PR_LocalReport"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "By Office Uses Only"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.C1DateEdit2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.c1DateEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1FlexGrid1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents C1FlexGrid1 As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents ActOk As C1.Win.C1Input.C1Button
+    Friend WithEvents C1DateEdit2 As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents c1DateEdit1 As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmbState As System.Windows.Forms.ComboBox
+End Class

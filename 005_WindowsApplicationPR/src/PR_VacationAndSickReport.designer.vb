@@ -1,0 +1,252 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PR_VacationAndSickReport
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PR_VacationAndSickReport))
+        Me.ActCancel = New C1.Win.C1Input.C1Button
+        Me.ActOk = New C1.Win.C1Input.C1Button
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.C1FlexGrid6 = New C1.Win.C1FlexGrid.C1FlexGrid
+        Me.c1DateEdit1 = New C1.Win.C1Input.C1DateEdit
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.cmbSortOrder = New System.Windows.Forms.ComboBox
+        Me.cmbOutputFormat = New System.Windows.Forms.ComboBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.C1FlexGrid6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.c1DateEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ActCancel
+        '
+        Me.ActCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ActCancel.Font = New System.Drawing.Font("Arial Narrow", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActCancel.Location = New System.Drawing.Point(446, 232)
+        Me.ActCancel.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActCancel.Name = "ActCancel"
+        Me.ActCancel.Size = New System.Drawing.Size(110, 35)
+        Me.ActCancel.TabIndex = 5
+        Me.ActCancel.Text = "&Cancel"
+        Me.ActCancel.UseVisualStyleBackColor = True
+        '
+        'ActOk
+        '
+        Me.ActOk.Font = New System.Drawing.Font("Arial Narrow", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActOk.Location = New System.Drawing.Point(328, 232)
+        Me.ActOk.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActOk.Name = "ActOk"
+        Me.ActOk.Size = New System.Drawing.Size(110, 35)
+        Me.ActOk.TabIndex = 4
+        Me.ActOk.Text = "&Print"
+        Me.ActOk.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.C1FlexGrid6)
+        Me.GroupBox1.Controls.Add(Me.c1DateEdit1)
+        Me.GroupBox1.Controls.Add(Me.CheckBox1)
+        Me.GroupBox1.Controls.Add(Me.CheckBox2)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.cmbSortOrder)
+        Me.GroupBox1.Controls.Add(Me.cmbOutputFormat)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Location = New System.Drawing.Point(13, 13)
+        Me.GroupBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox1.Size = New System.Drawing.Size(543, 211)
+        Me.GroupBox1.TabIndex = 3
+        Me.GroupBox1.TabStop = False
+        '
+        'C1FlexGrid6
+        '
+        Me.C1FlexGrid6.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
+        Me.C1FlexGrid6.AutoResize = True
+        Me.C1FlexGrid6.BackColor = System.Drawing.Color.Silver
+        Me.C1FlexGrid6.ColumnInfo = resources.GetString("C1FlexGrid6.ColumnInfo")
+        Me.C1FlexGrid6.ExtendLastCol = True
+        Me.C1FlexGrid6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+        Me.C1FlexGrid6.KeyActionEnter = C1.Win.C1FlexGrid.KeyActionEnum.None
+        Me.C1FlexGrid6.KeyActionTab = C1.Win.C1FlexGrid.KeyActionEnum.MoveAcrossOut
+        Me.C1FlexGrid6.Location = New System.Drawing.Point(162, 47)
+        Me.C1FlexGrid6.Name = "C1FlexGrid6"
+        Me.C1FlexGrid6.Rows.Count = 1
+        Me.C1FlexGrid6.Rows.DefaultSize = 20
+        Me.C1FlexGrid6.Rows.Fixed = 0
+        Me.C1FlexGrid6.ScrollBars = System.Windows.Forms.ScrollBars.None
+        Me.C1FlexGrid6.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.ListBox
+        Me.C1FlexGrid6.ShowSortPosition = C1.Win.C1FlexGrid.ShowSortPositionEnum.None
+        Me.C1FlexGrid6.ShowThemedHeaders = C1.Win.C1FlexGrid.ShowThemedHeadersEnum.Columns
+        Me.C1FlexGrid6.Size = New System.Drawing.Size(363, 24)
+        Me.C1FlexGrid6.StyleInfo = resources.GetString("C1FlexGrid6.StyleInfo")
+        Me.C1FlexGrid6.TabIndex = 2
+        Me.C1FlexGrid6.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue
+        '
+        'c1DateEdit1
+        '
+        Me.c1DateEdit1.Calendar.Font = New System.Drawing.Font("Verdana", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.c1DateEdit1.FormatType = C1.Win.C1Input.FormatTypeEnum.LongDate
+        Me.c1DateEdit1.Location = New System.Drawing.Point(162, 21)
+        Me.c1DateEdit1.Name = "c1DateEdit1"
+        Me.c1DateEdit1.Size = New System.Drawing.Size(150, 21)
+        Me.c1DateEdit1.TabIndex = 0
+        Me.c1DateEdit1.Tag = Nothing
+        Me.c1DateEdit1.VisualStyle = C1.Win.C1Input.VisualStyle.System
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox1.Location = New System.Drawing.Point(32, 152)
+        Me.CheckBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Size = New System.Drawing.Size(154, 19)
+        Me.CheckBox1.TabIndex = 5
+        Me.CheckBox1.Text = "Employee Status"
+        Me.CheckBox1.UseVisualStyleBackColor = False
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.AutoSize = True
+        Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox2.Location = New System.Drawing.Point(31, 179)
+        Me.CheckBox2.Margin = New System.Windows.Forms.Padding(4)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Size = New System.Drawing.Size(201, 19)
+        Me.CheckBox2.TabIndex = 6
+        Me.CheckBox2.Text = "Display Departments"
+        Me.CheckBox2.UseVisualStyleBackColor = False
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Location = New System.Drawing.Point(49, 26)
+        Me.Label4.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(65, 15)
+        Me.Label4.TabIndex = 25
+        Me.Label4.Text = "Report Date"
+        '
+        'cmbSortOrder
+        '
+        Me.cmbSortOrder.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbSortOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbSortOrder.Enabled = False
+        Me.cmbSortOrder.FormattingEnabled = True
+        Me.cmbSortOrder.Location = New System.Drawing.Point(162, 109)
+        Me.cmbSortOrder.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmbSortOrder.Name = "cmbSortOrder"
+        Me.cmbSortOrder.Size = New System.Drawing.Size(158, 23)
+        Me.cmbSortOrder.TabIndex = 4
+        '
+        'cmbOutputFormat
+        '
+        Me.cmbOutputFormat.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbOutputFormat.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbOutputFormat.Enabled = False
+        Me.cmbOutputFormat.FormattingEnabled = True
+        Me.cmbOutputFormat.Location = New System.Drawing.Point(162, 78)
+        Me.cmbOutputFormat.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmbOutputFormat.Name = "cmbOutputFormat"
+        Me.cmbOutputFormat.Size = New System.Drawing.Size(111, 23)
+        Me.cmbOutputFormat.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Location = New System.Drawing.Point(28, 56)
+        Me.Label3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(86, 15)
+        Me.Label3.TabIndex = 24
+        Me.Label3.Text = "Labor Account"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Location = New System.Drawing.Point(26, 86)
+        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(88, 15)
+        Me.Label1.TabIndex = 21
+        Me.Label1.Text = "Output Format"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Location = New System.Drawing.Point(48, 117)
+        Me.Label2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(66, 15)
+        Me.Label2.TabIndex = 22
+        Me.Label2.Text = "Sort Order"
+        '
+        'PR_VacationAndSickReport
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.ActCancel
+        Me.CaptionFont = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.CausesValidation = False
+        Me.ClientSize = New System.Drawing.Size(569, 280)
+        Me.Controls.Add(Me.ActCancel)
+        Me.Controls.Add(Me.ActOk)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Font = New System.Drawing.Font("Arial Narrow", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "PR_VacationAndSickReport"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Vacation and Sick Report"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.C1FlexGrid6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.c1DateEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents ActOk As C1.Win.C1Input.C1Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents C1FlexGrid6 As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents c1DateEdit1 As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmbSortOrder As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbOutputFormat As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

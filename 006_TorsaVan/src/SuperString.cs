@@ -1,0 +1,53 @@
+using System.Runtime.CompilerServices;
+
+namespace TorsaVan
+{
+    /// <summary>
+    /// Wraps one string with Left, Right and Mid helpers built on Substring; any length or index
+    /// outside the string throws ArgumentOutOfRangeException, and a null wrapped string throws
+    /// NullReferenceException.
+    /// </summary>
+    class SuperString
+    {
+        private string MyString;
+        
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public SuperString(string aString)
+        {
+            MyString = aString;
+        }
+
+		
+		[MethodImpl(MethodImplOptions.NoInlining)]
+        public string Left(int length)
+        {
+            string result = MyString.Substring(0, length);
+            return result;
+        }
+		
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public string Right(int length)
+        {
+            // Takes the last length characters: for "ABCDEF" and 2 the start is 6 - 2 = 4, giving
+            // "EF".
+            string result = MyString.Substring(MyString.Length - length, length);
+            return result;
+        }
+		
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public string Mid(int startIndex, int length)
+        {
+            string result = MyString.Substring(startIndex, length);
+            return result;
+        }
+		
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public string Mid(int startIndex)
+        {
+            // Returns everything from startIndex to the end; startIndex equal to Length gives an
+            // empty string.
+            string result = MyString.Substring(startIndex);
+            return result;
+        }
+    }
+}

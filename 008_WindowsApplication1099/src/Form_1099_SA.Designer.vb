@@ -1,0 +1,484 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form_1099_SA
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
+        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.cmbBoxNumber = New System.Windows.Forms.ComboBox
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.txtField4 = New System.Windows.Forms.TextBox
+        Me.txtField3 = New System.Windows.Forms.TextBox
+        Me.txtField2 = New System.Windows.Forms.TextBox
+        Me.txtField1 = New System.Windows.Forms.TextBox
+        Me.txtVendorID = New System.Windows.Forms.TextBox
+        Me.txtVendorAddress3 = New System.Windows.Forms.TextBox
+        Me.txtVendorAddress2 = New System.Windows.Forms.TextBox
+        Me.txtVendorAddress1 = New System.Windows.Forms.TextBox
+        Me.txtVendorName = New System.Windows.Forms.TextBox
+        Me.txtVendorFederalID = New System.Windows.Forms.TextBox
+        Me.txtPhone = New System.Windows.Forms.TextBox
+        Me.txtAddress3 = New System.Windows.Forms.TextBox
+        Me.txtAddress2 = New System.Windows.Forms.TextBox
+        Me.txtAddress1 = New System.Windows.Forms.TextBox
+        Me.txtName = New System.Windows.Forms.TextBox
+        Me.chkCorrected = New System.Windows.Forms.CheckBox
+        Me.chkVoid = New System.Windows.Forms.CheckBox
+        Me.txtFederalID = New System.Windows.Forms.TextBox
+        Me.ActCancel = New C1.Win.C1Input.C1Button
+        Me.ActOk = New C1.Win.C1Input.C1Button
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'SplitContainer1
+        '
+        Me.SplitContainer1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SplitContainer1.Location = New System.Drawing.Point(0, 0)
+        Me.SplitContainer1.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.SplitContainer1.Name = "SplitContainer1"
+        Me.SplitContainer1.Orientation = System.Windows.Forms.Orientation.Horizontal
+        '
+        'SplitContainer1.Panel1
+        '
+        Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.Resources.f1099sa_24
+        Me.SplitContainer1.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.SplitContainer1.Panel1.Controls.Add(Me.TextBox1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.cmbBoxNumber)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.Label12)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.CheckBox3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.CheckBox2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.CheckBox1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtField4)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtField3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtField2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtField1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtVendorID)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtVendorAddress3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtVendorAddress2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtVendorAddress1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtVendorName)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtVendorFederalID)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtPhone)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtAddress3)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtAddress2)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtAddress1)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtName)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.chkCorrected)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.chkVoid)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.txtFederalID)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.ActCancel)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.ActOk)
+        Me.SplitContainer1.Size = New System.Drawing.Size(850, 472)
+        Me.SplitContainer1.SplitterDistance = 406
+        Me.SplitContainer1.TabIndex = 0
+        Me.SplitContainer1.TabStop = False
+        '
+        'TextBox1
+        '
+        Me.TextBox1.BackColor = System.Drawing.SystemColors.Window
+        Me.TextBox1.Enabled = False
+        Me.TextBox1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox1.Location = New System.Drawing.Point(599, 133)
+        Me.TextBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.TextBox1.MaxLength = 20
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(46, 21)
+        Me.TextBox1.TabIndex = 82
+        '
+        'cmbBoxNumber
+        '
+        Me.cmbBoxNumber.BackColor = System.Drawing.SystemColors.Info
+        Me.cmbBoxNumber.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbBoxNumber.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbBoxNumber.FormattingEnabled = True
+        Me.cmbBoxNumber.Location = New System.Drawing.Point(722, 13)
+        Me.cmbBoxNumber.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmbBoxNumber.Name = "cmbBoxNumber"
+        Me.cmbBoxNumber.Size = New System.Drawing.Size(115, 23)
+        Me.cmbBoxNumber.TabIndex = 7
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.BackColor = System.Drawing.Color.Transparent
+        Me.Label12.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label12.Location = New System.Drawing.Point(606, 16)
+        Me.Label12.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(96, 16)
+        Me.Label12.TabIndex = 62
+        Me.Label12.Text = "Box Number:"
+        '
+        'CheckBox3
+        '
+        Me.CheckBox3.AutoSize = True
+        Me.CheckBox3.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CheckBox3.Location = New System.Drawing.Point(469, 279)
+        Me.CheckBox3.Margin = New System.Windows.Forms.Padding(4)
+        Me.CheckBox3.Name = "CheckBox3"
+        Me.CheckBox3.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox3.TabIndex = 6
+        Me.CheckBox3.TabStop = False
+        Me.CheckBox3.UseVisualStyleBackColor = False
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.AutoSize = True
+        Me.CheckBox2.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CheckBox2.Location = New System.Drawing.Point(469, 257)
+        Me.CheckBox2.Margin = New System.Windows.Forms.Padding(4)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox2.TabIndex = 5
+        Me.CheckBox2.TabStop = False
+        Me.CheckBox2.UseVisualStyleBackColor = False
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
+        Me.CheckBox1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CheckBox1.Location = New System.Drawing.Point(469, 235)
+        Me.CheckBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox1.TabIndex = 4
+        Me.CheckBox1.TabStop = False
+        Me.CheckBox1.UseVisualStyleBackColor = False
+        '
+        'txtField4
+        '
+        Me.txtField4.BackColor = System.Drawing.SystemColors.Info
+        Me.txtField4.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtField4.Location = New System.Drawing.Point(573, 207)
+        Me.txtField4.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtField4.MaxLength = 20
+        Me.txtField4.Name = "txtField4"
+        Me.txtField4.Size = New System.Drawing.Size(105, 21)
+        Me.txtField4.TabIndex = 3
+        Me.txtField4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtField3
+        '
+        Me.txtField3.BackColor = System.Drawing.SystemColors.Info
+        Me.txtField3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtField3.Location = New System.Drawing.Point(431, 207)
+        Me.txtField3.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtField3.MaxLength = 20
+        Me.txtField3.Name = "txtField3"
+        Me.txtField3.Size = New System.Drawing.Size(108, 21)
+        Me.txtField3.TabIndex = 2
+        '
+        'txtField2
+        '
+        Me.txtField2.BackColor = System.Drawing.SystemColors.Info
+        Me.txtField2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtField2.Location = New System.Drawing.Point(573, 163)
+        Me.txtField2.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtField2.MaxLength = 20
+        Me.txtField2.Name = "txtField2"
+        Me.txtField2.Size = New System.Drawing.Size(105, 21)
+        Me.txtField2.TabIndex = 1
+        Me.txtField2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtField1
+        '
+        Me.txtField1.BackColor = System.Drawing.SystemColors.Info
+        Me.txtField1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtField1.Location = New System.Drawing.Point(431, 163)
+        Me.txtField1.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtField1.MaxLength = 20
+        Me.txtField1.Name = "txtField1"
+        Me.txtField1.Size = New System.Drawing.Size(108, 21)
+        Me.txtField1.TabIndex = 0
+        Me.txtField1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtVendorID
+        '
+        Me.txtVendorID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtVendorID.Enabled = False
+        Me.txtVendorID.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVendorID.Location = New System.Drawing.Point(236, 303)
+        Me.txtVendorID.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtVendorID.MaxLength = 20
+        Me.txtVendorID.Name = "txtVendorID"
+        Me.txtVendorID.ReadOnly = True
+        Me.txtVendorID.Size = New System.Drawing.Size(157, 21)
+        Me.txtVendorID.TabIndex = 55
+        '
+        'txtVendorAddress3
+        '
+        Me.txtVendorAddress3.BackColor = System.Drawing.SystemColors.Window
+        Me.txtVendorAddress3.Enabled = False
+        Me.txtVendorAddress3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVendorAddress3.Location = New System.Drawing.Point(78, 279)
+        Me.txtVendorAddress3.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtVendorAddress3.MaxLength = 20
+        Me.txtVendorAddress3.Name = "txtVendorAddress3"
+        Me.txtVendorAddress3.ReadOnly = True
+        Me.txtVendorAddress3.Size = New System.Drawing.Size(315, 21)
+        Me.txtVendorAddress3.TabIndex = 54
+        '
+        'txtVendorAddress2
+        '
+        Me.txtVendorAddress2.BackColor = System.Drawing.SystemColors.Window
+        Me.txtVendorAddress2.Enabled = False
+        Me.txtVendorAddress2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVendorAddress2.Location = New System.Drawing.Point(78, 246)
+        Me.txtVendorAddress2.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtVendorAddress2.MaxLength = 20
+        Me.txtVendorAddress2.Name = "txtVendorAddress2"
+        Me.txtVendorAddress2.ReadOnly = True
+        Me.txtVendorAddress2.Size = New System.Drawing.Size(315, 21)
+        Me.txtVendorAddress2.TabIndex = 53
+        '
+        'txtVendorAddress1
+        '
+        Me.txtVendorAddress1.BackColor = System.Drawing.SystemColors.Window
+        Me.txtVendorAddress1.Enabled = False
+        Me.txtVendorAddress1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVendorAddress1.Location = New System.Drawing.Point(78, 216)
+        Me.txtVendorAddress1.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtVendorAddress1.MaxLength = 20
+        Me.txtVendorAddress1.Name = "txtVendorAddress1"
+        Me.txtVendorAddress1.ReadOnly = True
+        Me.txtVendorAddress1.Size = New System.Drawing.Size(315, 21)
+        Me.txtVendorAddress1.TabIndex = 52
+        '
+        'txtVendorName
+        '
+        Me.txtVendorName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtVendorName.Enabled = False
+        Me.txtVendorName.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVendorName.Location = New System.Drawing.Point(78, 195)
+        Me.txtVendorName.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtVendorName.MaxLength = 20
+        Me.txtVendorName.Name = "txtVendorName"
+        Me.txtVendorName.ReadOnly = True
+        Me.txtVendorName.Size = New System.Drawing.Size(315, 21)
+        Me.txtVendorName.TabIndex = 51
+        '
+        'txtVendorFederalID
+        '
+        Me.txtVendorFederalID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtVendorFederalID.Enabled = False
+        Me.txtVendorFederalID.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVendorFederalID.Location = New System.Drawing.Point(247, 163)
+        Me.txtVendorFederalID.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtVendorFederalID.MaxLength = 20
+        Me.txtVendorFederalID.Name = "txtVendorFederalID"
+        Me.txtVendorFederalID.ReadOnly = True
+        Me.txtVendorFederalID.Size = New System.Drawing.Size(146, 21)
+        Me.txtVendorFederalID.TabIndex = 50
+        '
+        'txtPhone
+        '
+        Me.txtPhone.BackColor = System.Drawing.SystemColors.Window
+        Me.txtPhone.Enabled = False
+        Me.txtPhone.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtPhone.Location = New System.Drawing.Point(401, 62)
+        Me.txtPhone.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPhone.MaxLength = 20
+        Me.txtPhone.Name = "txtPhone"
+        Me.txtPhone.ReadOnly = True
+        Me.txtPhone.Size = New System.Drawing.Size(116, 21)
+        Me.txtPhone.TabIndex = 49
+        '
+        'txtAddress3
+        '
+        Me.txtAddress3.BackColor = System.Drawing.SystemColors.Window
+        Me.txtAddress3.Enabled = False
+        Me.txtAddress3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAddress3.Location = New System.Drawing.Point(78, 133)
+        Me.txtAddress3.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress3.MaxLength = 20
+        Me.txtAddress3.Name = "txtAddress3"
+        Me.txtAddress3.ReadOnly = True
+        Me.txtAddress3.Size = New System.Drawing.Size(315, 21)
+        Me.txtAddress3.TabIndex = 48
+        '
+        'txtAddress2
+        '
+        Me.txtAddress2.BackColor = System.Drawing.SystemColors.Window
+        Me.txtAddress2.Enabled = False
+        Me.txtAddress2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAddress2.Location = New System.Drawing.Point(78, 112)
+        Me.txtAddress2.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress2.MaxLength = 20
+        Me.txtAddress2.Name = "txtAddress2"
+        Me.txtAddress2.ReadOnly = True
+        Me.txtAddress2.Size = New System.Drawing.Size(315, 21)
+        Me.txtAddress2.TabIndex = 47
+        '
+        'txtAddress1
+        '
+        Me.txtAddress1.BackColor = System.Drawing.SystemColors.Window
+        Me.txtAddress1.Enabled = False
+        Me.txtAddress1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtAddress1.Location = New System.Drawing.Point(78, 91)
+        Me.txtAddress1.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress1.MaxLength = 20
+        Me.txtAddress1.Name = "txtAddress1"
+        Me.txtAddress1.ReadOnly = True
+        Me.txtAddress1.Size = New System.Drawing.Size(315, 21)
+        Me.txtAddress1.TabIndex = 46
+        '
+        'txtName
+        '
+        Me.txtName.BackColor = System.Drawing.SystemColors.Window
+        Me.txtName.Enabled = False
+        Me.txtName.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtName.Location = New System.Drawing.Point(78, 70)
+        Me.txtName.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtName.MaxLength = 20
+        Me.txtName.Name = "txtName"
+        Me.txtName.ReadOnly = True
+        Me.txtName.Size = New System.Drawing.Size(315, 21)
+        Me.txtName.TabIndex = 45
+        '
+        'chkCorrected
+        '
+        Me.chkCorrected.AutoSize = True
+        Me.chkCorrected.BackColor = System.Drawing.Color.Transparent
+        Me.chkCorrected.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkCorrected.Location = New System.Drawing.Point(341, 35)
+        Me.chkCorrected.Margin = New System.Windows.Forms.Padding(4)
+        Me.chkCorrected.Name = "chkCorrected"
+        Me.chkCorrected.Size = New System.Drawing.Size(15, 14)
+        Me.chkCorrected.TabIndex = 9
+        Me.chkCorrected.TabStop = False
+        Me.chkCorrected.UseVisualStyleBackColor = False
+        '
+        'chkVoid
+        '
+        Me.chkVoid.AutoSize = True
+        Me.chkVoid.BackColor = System.Drawing.Color.Transparent
+        Me.chkVoid.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkVoid.Location = New System.Drawing.Point(261, 35)
+        Me.chkVoid.Margin = New System.Windows.Forms.Padding(4)
+        Me.chkVoid.Name = "chkVoid"
+        Me.chkVoid.Size = New System.Drawing.Size(15, 14)
+        Me.chkVoid.TabIndex = 8
+        Me.chkVoid.TabStop = False
+        Me.chkVoid.UseVisualStyleBackColor = False
+        '
+        'txtFederalID
+        '
+        Me.txtFederalID.BackColor = System.Drawing.SystemColors.Window
+        Me.txtFederalID.Enabled = False
+        Me.txtFederalID.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFederalID.Location = New System.Drawing.Point(78, 163)
+        Me.txtFederalID.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtFederalID.MaxLength = 20
+        Me.txtFederalID.Name = "txtFederalID"
+        Me.txtFederalID.ReadOnly = True
+        Me.txtFederalID.Size = New System.Drawing.Size(161, 21)
+        Me.txtFederalID.TabIndex = 42
+        '
+        'ActCancel
+        '
+        Me.ActCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ActCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ActCancel.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActCancel.Location = New System.Drawing.Point(727, 14)
+        Me.ActCancel.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActCancel.Name = "ActCancel"
+        Me.ActCancel.Size = New System.Drawing.Size(110, 35)
+        Me.ActCancel.TabIndex = 1
+        Me.ActCancel.Text = "Cancel"
+        Me.ActCancel.UseVisualStyleBackColor = True
+        '
+        'ActOk
+        '
+        Me.ActOk.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ActOk.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.ActOk.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ActOk.Location = New System.Drawing.Point(609, 14)
+        Me.ActOk.Margin = New System.Windows.Forms.Padding(4)
+        Me.ActOk.Name = "ActOk"
+        Me.ActOk.Size = New System.Drawing.Size(110, 35)
+        Me.ActOk.TabIndex = 0
+        Me.ActOk.Text = "OK"
+        Me.ActOk.UseVisualStyleBackColor = True
+        '
+        'Form_1099_SA
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.CaptionFont = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ClientSize = New System.Drawing.Size(850, 472)
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Form_1099_SA"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "1099-SA"
+        Me.SplitContainer1.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel1.PerformLayout()
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainer1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents txtField4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtField3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtField2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtField1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVendorID As System.Windows.Forms.TextBox
+    Friend WithEvents txtVendorAddress3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVendorAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVendorAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVendorName As System.Windows.Forms.TextBox
+    Friend WithEvents txtVendorFederalID As System.Windows.Forms.TextBox
+    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents chkCorrected As System.Windows.Forms.CheckBox
+    Friend WithEvents chkVoid As System.Windows.Forms.CheckBox
+    Friend WithEvents txtFederalID As System.Windows.Forms.TextBox
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
+    Friend WithEvents ActOk As C1.Win.C1Input.C1Button
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbBoxNumber As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,346 @@
+Imports C1.C1Pdf
+Imports C1.Win.C1FlexGrid
+Imports WindowsApplication_1099.WindowsApplication_1099
+
+
+Partial Module Module_PrintForms
+    ''' <summary>
+    ''' Draws one 1099-DIV per selected grid row into C1PdfDocument1, two per page, starting on the
+    ''' page already open. x and y shift every field together. ht_company is read by integer keys 0
+    ''' to 7.
+    ''' </summary>
+    Friend Sub PrintForm_1099_DIV(ByRef C1PdfDocument1 As C1.C1Pdf.C1PdfDocument,
+                              ByVal x As Integer, ByVal y As Integer, ByVal ht_company As Hashtable, ByVal C1FlexGrid1 As C1FlexGrid)
+        Dim textFont As New Font("Arial", 11)
+        Dim HtmlTextLeft As String = ""
+        Dim offSet As Integer = 0
+        ' Two forms per page, 396 points apart vertically.
+        Dim totRows As Integer = 2
+        Dim PrintRowSpacing As Integer = 396
+        Dim ShowCheckBoxes As Boolean = False
+        Dim Show1Only As Boolean = False
+        Dim bmp As Image = Nothing
+
+        ' Copy names are compared exactly, including the run of spaces before "Copy", so the
+        ' caller must pass the same text.
+        If g_My1099Copy = "Form 1099-DIV" Then
+            Select Case g_strYear
+                Case 2024, 2025, 2026
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_b_24.GetHbitmap())
+                Case 2022, 2023
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_b_22.GetHbitmap())
+                Case 2021
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_b_21.GetHbitmap())
+            End Select
+            ' This draws the image for the first page only; later pages get it again at the page
+            ' break.
+            C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+        ElseIf g_My1099Copy = "Form 1099-DIV     Copy C" Then
+            Select Case g_strYear
+                Case 2022, 2023
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_c_22.GetHbitmap())
+                Case 2021
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_c_21.GetHbitmap())
+            End Select
+            C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+            ' ShowCheckBoxes gates the TransactionReportingAgent box at x + 173; Show1Only gates
+            ' the state check at x + 251 near the bottom. Copy C turns on both.
+            ShowCheckBoxes = True
+            Show1Only = True
+
+        ElseIf g_My1099Copy = "Form 1099-DIV     Copy 1" Then
+            Select Case g_strYear
+                Case 2024, 2025, 2026
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_1_24.GetHbitmap())
+                Case 2022, 2023
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_1_22.GetHbitmap())
+                Case 2021
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_1_21.GetHbitmap())
+            End Select
+            C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+            ShowCheckBoxes = True
+
+        ElseIf g_My1099Copy = "Form 1099-DIV     Copy 2" Then
+            Select Case g_strYear
+                Case 2024, 2025, 2026
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_2_24.GetHbitmap())
+                Case 2022, 2023
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_2_22.GetHbitmap())
+                Case 2021
+                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_2_21.GetHbitmap())
+            End Select
+            C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+            ShowCheckBoxes = True
+
+        Else
+            PrintRowSpacing = 396
+            ShowCheckBoxes = True
+            Show1Only = True
+        End If
+        Dim Rec As System.Drawing.RectangleF = C1PdfDocument1.PageRectangle
+        Dim sf As System.Drawing.StringFormat = New System.Drawing.StringFormat()
+        Dim clsSecurity As New WELSANOR.MainSecurityManager
+        Try
+            Dim recordId As Long
+
+            ' Each Y is the top of a 25-point band and text is centered in it, so a field set to Y
+            ' = 17 prints centered on 29.5.
+            sf.LineAlignment = StringAlignment.Center
+            sf.Alignment = StringAlignment.Near
+
+            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
+
+            ' The 1000-point width keeps each value on one line; later steps only move X and Y.
+            Rec = New RectangleF(x, y, 1000, 25)
+
+
+            recordId = 0
+            For I = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1
+                ' Header rows below Rows.Fixed are skipped; a row prints only when it is visible
+                ' and its column 2 value is true. Column 1 holds the Main_1099 Id.
+                If Not (C1FlexGrid1.Rows(I).Visible AndAlso C1FlexGrid1(I, 2)) Then Continue For
+                recordId = C1FlexGrid1(I, 1)
+                ' First throws when no Main_1099 row has this Id, and so does First for the vendor
+                ' below; the Catch then ends the whole loop, so checked rows after it get no form.
+                Dim mainRecord As Object = (From V As Main_1099 In db.Main_1099 Where V.Id.Equals(recordId)).First
+                If mainRecord IsNot Nothing Then
+                    Dim vendorId As String = mainRecord.Id.ToString
+                    Dim vendorName = (From V As Main_Vendors In db.Main_Vendors Where V.Id.Equals(vendorId)).First
+                    If vendorName IsNot Nothing Then
+
+                        ' offSet is the slot on the current page, 0 or 1. The page break happens
+                        ' before drawing, so a run that ends on a full page leaves no trailing
+                        ' blank page.
+                        If offSet = totRows Then
+                            offSet = 0
+                            C1PdfDocument1.NewPage()
+                            Rec = New RectangleF(x, y, 1000, 25)
+                            ' Each new page gets the form image again, except when the copy is
+                            ' Copy 1.
+                            If Utility.g_My1099Copy <> "Form 1099-DIV     Copy 1" Then
+                                C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+                            End If
+                        End If
+                        ' Every field sits at y plus its own offset plus PrintRowSpacing times
+                        ' offSet; with y = 0 this check row lands at 17 on the first form and 413
+                        ' on the second.
+                        Rec.Y = CInt(y + 17 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 173)
+                        HtmlTextLeft = IIf(mainRecord.TransactionReportingAgent, "X", "")
+                        If ShowCheckBoxes Then
+                            C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
+                        End If
+
+                        Rec.X = CInt(x + 231)
+                        HtmlTextLeft = IIf(mainRecord.CorrectedReturn, "X", "")
+
+                        ' The corrected mark is drawn on every copy, unlike the box above it.
+                        C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
+
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 45 + (PrintRowSpacing * offSet))
+                        ' ht_company keys used: 1 here, 2 to 4 on the next lines, 5, 6 and 7
+                        ' joined as "5 6, 7", and 0 on the row with the FederalID.
+                        C1PdfDocument1.DrawString(ht_company.Item(1), textFont, Brushes.Black, Rec, sf)
+
+                        Rec.X = CInt(x + 305)
+                        Rec.Y = CInt(y + 52 + (PrintRowSpacing * offSet))
+                        ' Val yields 0 for blank or non-numeric text, so empty, zero and negative
+                        ' amounts leave the box empty; the same rule holds for every amount below.
+                        If Val(mainRecord.CorrectedDateOfPayment) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.CorrectedDateOfPayment), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 55 + (PrintRowSpacing * offSet))
+                        C1PdfDocument1.DrawString(ht_company.Item(2), textFont, Brushes.Black, Rec, sf)
+                        Rec.Y = CInt(y + 65 + (PrintRowSpacing * offSet))
+                        C1PdfDocument1.DrawString(ht_company.Item(3), textFont, Brushes.Black, Rec, sf)
+                        Rec.Y = CInt(y + 75 + (PrintRowSpacing * offSet))
+                        C1PdfDocument1.DrawString(ht_company.Item(4), textFont, Brushes.Black, Rec, sf)
+                        Rec.Y = CInt(y + 85 + (PrintRowSpacing * offSet))
+                        C1PdfDocument1.DrawString(ht_company.Item(5) + " " + ht_company.Item(6) + ", " + ht_company.Item(7), textFont, Brushes.Black, Rec, sf)
+                        ' No tax year is printed for 2021. From 2024 the full year is drawn; for
+                        ' 2022 and 2023 Mid keeps only the last two digits, so "2023" prints "23",
+                        ' set 12 points further right.
+                        If g_strYear > 2021 Then
+                            Rec.Y = CInt(y + 85 + (PrintRowSpacing * offSet)) 'CalendarYear
+                            If g_strYear > 2023 Then
+                                Rec.X = CInt(x + 405) 'CalendarYear
+                                C1PdfDocument1.DrawString(g_strYear, textFont, Brushes.Black, Rec, sf) 'CalendarYear
+                            Else
+                                Rec.X = CInt(x + 417) 'CalendarYear
+                                C1PdfDocument1.DrawString(Mid(g_strYear, 3), textFont, Brushes.Black, Rec, sf)
+                            End If
+                        End If
+
+                        Rec.X = CInt(x + 305)
+                        Rec.Y = CInt(y + 87 + (PrintRowSpacing * offSet))
+                        If Val(mainRecord.NonTaxablePriorDistributions) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.NonTaxablePriorDistributions), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 112 + (PrintRowSpacing * offSet))
+
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.NONTAXABLEDistribution) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.NONTAXABLEDistribution), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.FederalIncometaxcrefunded) > 0 Then
+
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.FederalIncometaxcrefunded), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 136 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.InvestmentExpenses) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.InvestmentExpenses), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.Foreigntaxpaid) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Foreigntaxpaid), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 160 + (PrintRowSpacing * offSet))
+                        C1PdfDocument1.DrawString(ht_company.Item(0), textFont, Brushes.Black, Rec, sf)
+                        Rec.X = CInt(x + 165)
+                        ' The stored FederalID goes through StringDecrypt with g_MSGText before it
+                        ' is drawn.
+                        C1PdfDocument1.DrawString(clsSecurity.StringDecrypt(vendorName.FederalID, g_MSGText), textFont, Brushes.Black, Rec, sf)
+
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.Foreigncountry) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Foreigncountry), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.Noncashliquidationdistributions) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Noncashliquidationdistributions), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.Y = CInt(y + 185 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.ExemptinteresteDividendsPR) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.ExemptinteresteDividendsPR), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.SpecifiedPrivateactivitybondinterest) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.SpecifiedPrivateactivitybondinterest), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 195 + (PrintRowSpacing * offSet))
+
+                        C1PdfDocument1.DrawString(vendorName.VendorName, textFont, Brushes.Black, Rec, sf)
+
+                        Rec.Y = CInt(y + 208 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.Fishpurchase) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Fishpurchase), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.Cashliquidationdistributions) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Cashliquidationdistributions), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.Y = CInt(y + 220 + (PrintRowSpacing * offSet))
+
+                        ' With no second address line, Address1 moves down to the 230 row; with
+                        ' two lines, Address1 takes the 220 row set above. Either way the last
+                        ' street line sits at 230. Address2 must not be Nothing, or Length throws
+                        ' and printing stops.
+                        If vendorName.Main_AddressInfo.Address2.Length = 0 Then
+                            Rec.X = CInt(x + 45)
+                            Rec.Y = CInt(y + 230 + (PrintRowSpacing * offSet))
+                            C1PdfDocument1.DrawString(vendorName.Main_AddressInfo.Address1, textFont, Brushes.Black, Rec, sf)
+                        Else
+                            Rec.X = CInt(x + 45)
+                            C1PdfDocument1.DrawString(vendorName.Main_AddressInfo.Address1, textFont, Brushes.Black, Rec, sf)
+                            Rec.Y = CInt(y + 230 + (PrintRowSpacing * offSet))
+                            C1PdfDocument1.DrawString(vendorName.Main_AddressInfo.Address2, textFont, Brushes.Black, Rec, sf)
+                        End If
+
+
+                        Rec.Y = CInt(y + 245 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.Unrealizedgainsl1550portion) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Unrealizedgainsl1550portion), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 405)
+                        ' SectionD is drawn as its stored text, not passed through Val and Format
+                        ' like the other amounts.
+                        If Val(mainRecord.SectionD) > 0.0 Then
+                            C1PdfDocument1.DrawString(mainRecord.SectionD, textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 268 + (PrintRowSpacing * offSet))
+                        C1PdfDocument1.DrawString(
+                            vendorName.Main_AddressInfo.City + ", " +
+                            vendorName.Main_AddressInfo.State + " " +
+                            vendorName.Main_AddressInfo.Zip, textFont, Brushes.Black, Rec, sf)
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.NetSection199ADiv) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.NetSection199ADiv), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.SectionF) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.SectionF), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+
+                        Rec.Y = CInt(y + 303 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 251)
+                        ' The FATCA box shows the stored text itself, and only when it is exactly
+                        ' "True".
+                        HtmlTextLeft = IIf(mainRecord.FatcaFilingRequirement = "True",
+                                                   mainRecord.FatcaFilingRequirement, "")
+                        C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
+                        Rec.X = CInt(x + 305)
+                        If Val(mainRecord.Investmentoilandgasincome) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Investmentoilandgasincome), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.TaxesonanICGC) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.TaxesonanICGC), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.Y = CInt(y + 325 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 285)
+                        C1PdfDocument1.DrawString(mainRecord.Primary1, textFont, Brushes.Black, Rec, sf)
+
+                        Rec.X = CInt(x + 320)
+                        C1PdfDocument1.DrawString(mainRecord.Primary2, textFont, Brushes.Black, Rec, sf)
+
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.Stateincometaxwithheld) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Stateincometaxwithheld), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.Y = CInt(y + 328 + (PrintRowSpacing * offSet))
+                        Rec.X = CInt(x + 251)
+                        ' This state check prints only when Show1Only is set.
+                        HtmlTextLeft = IIf(mainRecord.StatesampleFirstCheck = "True",
+                                                   mainRecord.StatesampleFirstCheck, "")
+                        If Show1Only Then
+                            C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
+                        End If
+                        Rec.X = CInt(x + 45)
+                        Rec.Y = CInt(y + 340 + (PrintRowSpacing * offSet))
+                        C1PdfDocument1.DrawString(vendorName.VendorID, textFont, Brushes.Black, Rec, sf)
+                        Rec.X = CInt(x + 285)
+                        C1PdfDocument1.DrawString(mainRecord.Secondary1, textFont, Brushes.Black, Rec, sf)
+                        Rec.X = CInt(x + 320)
+                        C1PdfDocument1.DrawString(mainRecord.Secondary2, textFont, Brushes.Black, Rec, sf)
+                        Rec.X = CInt(x + 405)
+                        If Val(mainRecord.StateNumber) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.StateNumber), ""), textFont, Brushes.Black, Rec, sf)
+                        End If
+                    End If
+                    ' offSet advances once per form, moving the next one down by PrintRowSpacing
+                    ' or onto a new page.
+                    offSet += 1
+                End If
+            Next
+        Catch ex As Exception
+            ' Any exception stops printing at the current row; forms already drawn stay in the
+            ' document and the user only sees this message.
+            MsgBox("From Print 1099 Form:" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+End Module

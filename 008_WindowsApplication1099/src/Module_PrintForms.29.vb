@@ -1,0 +1,386 @@
+Imports System.Drawing.Printing
+Imports C1.Win.C1Command
+Imports C1.C1Pdf
+Imports System.Drawing
+Imports System.Data.Linq.SqlClient
+Imports WindowsApplication_1099.WindowsApplication_1099
+
+Partial Module Module_PrintForms
+
+    ''' <summary>
+    ''' Draws one 1099-R per ticked, visible grid row onto the caller's document, two per page,
+    ''' starting on its current page. x and y shift every field, so the whole layout can be nudged
+    ''' to fit the printer. ht_company must hold keys 0 to 7 for the payer's details. Any exception
+    ''' stops the loop with a message box, and the pages already drawn stay in the document.
+    ''' </summary>
+    Friend Sub PrintForm_1099_R(ByRef C1PdfDocument1 As C1PdfDocument, ByVal x As Integer, ByVal y As Integer, ByVal ht_company As Hashtable, ByVal C1FlexGrid1 As C1.Win.C1FlexGrid.C1FlexGrid)
+        Dim drawFont As Font = New System.Drawing.Font("Arial", 11)
+        Dim strAcc As String = ""
+        Dim RowCounter As Integer = 0
+        ' Records per page. When RowCounter reaches this, a new page is started before the next
+        ' record is drawn, so no blank page is left at the end.
+        Dim delta As Integer = 2
+
+        ' Vertical offset of the second form on a page. For example, the recipient name line sits
+        ' at y+207 for the first record and at y+207+396 = y+603 for the second.
+        Dim gap As Integer = 396
+
+        ' Gates only the corrected-return mark. It is set for copies D and 1 and for the no-image
+        ' branch, and left False for copies B, C and 2.
+        Dim need_address_string As Boolean : need_address_string = False
+
+        Dim Img As Image = Nothing
+        ' Picks the form-copy background by copy and tax year. Copy D has images only for 2020 to
+        ' 2023, and the others for 2020 to 2025.
+        If g_My1099Copy = My1099Copy_B Then
+            Select Case g_strYear
+                Case 2020 + 5
+                    Img = Image.FromHbitmap(My.Resources.f1099r_b_25.GetHbitmap)
+                Case 2020 + 4
+                    Img = Image.FromHbitmap(My.Resources.f1099r_b_24.GetHbitmap)
+                Case 2020 + 3
+                    Img = Image.FromHbitmap(My.Resources.f1099r_b_23.GetHbitmap)
+                Case 2020 + 2
+                    Img = Image.FromHbitmap(My.Resources.f1099r_b_22.GetHbitmap)
+                Case 2020 + 1
+                    Img = Image.FromHbitmap(My.Resources.f1099r_b_21.GetHbitmap)
+                Case 2020 + 0
+                    Img = Image.FromHbitmap(My.Resources.f1099r_b_20.GetHbitmap)
+            End Select
+            C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+        ElseIf g_My1099Copy = My1099Copy_C Then
+            Select Case g_strYear
+                Case 2020 + 5
+                    Img = Image.FromHbitmap(My.Resources.f1099r_c_25.GetHbitmap)
+                Case 2020 + 4
+                    Img = Image.FromHbitmap(My.Resources.f1099r_c_24.GetHbitmap)
+                Case 2020 + 3
+                    Img = Image.FromHbitmap(My.Resources.f1099r_c_23.GetHbitmap)
+                Case 2020 + 2
+                    Img = Image.FromHbitmap(My.Resources.f1099r_c_22.GetHbitmap)
+                Case 2020 + 1
+                    Img = Image.FromHbitmap(My.Resources.f1099r_c_21.GetHbitmap)
+                Case 2020 + 0
+                    Img = Image.FromHbitmap(My.Resources.f1099r_c_20.GetHbitmap)
+            End Select
+            C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+        ElseIf g_My1099Copy = My1099Copy_D Then
+            Select Case g_strYear
+                Case 2020 + 3
+                    Img = Image.FromHbitmap(My.Resources.f1099r_d_23.GetHbitmap)
+                Case 2020 + 2
+                    Img = Image.FromHbitmap(My.Resources.f1099r_d_22.GetHbitmap)
+                Case 2020 + 1
+                    Img = Image.FromHbitmap(My.Resources.f1099r_d_21.GetHbitmap)
+                Case 2020 + 0
+                    Img = Image.FromHbitmap(My.Resources.f1099r_d_20.GetHbitmap)
+            End Select
+            C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+            need_address_string = True
+        ElseIf g_My1099Copy = My1099Copy_1 Then
+            Select Case g_strYear
+                Case 2020 + 5
+                    Img = Image.FromHbitmap(My.Resources.f1099r_1_25.GetHbitmap)
+                Case 2020 + 4
+                    Img = Image.FromHbitmap(My.Resources.f1099r_1_24.GetHbitmap)
+                Case 2020 + 3
+                    Img = Image.FromHbitmap(My.Resources.f1099r_1_23.GetHbitmap)
+                Case 2020 + 2
+                    Img = Image.FromHbitmap(My.Resources.f1099r_1_22.GetHbitmap)
+                Case 2020 + 1
+                    Img = Image.FromHbitmap(My.Resources.f1099r_1_21.GetHbitmap)
+                Case 2020 + 0
+                    Img = Image.FromHbitmap(My.Resources.f1099r_1_20.GetHbitmap)
+            End Select
+            C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+            need_address_string = True
+        ElseIf g_My1099Copy = My1099Copy_2 Then
+            Select Case g_strYear
+                Case 2020 + 5
+                    Img = Image.FromHbitmap(My.Resources.f1099r_2_25.GetHbitmap)
+                Case 2020 + 4
+                    Img = Image.FromHbitmap(My.Resources.f1099r_2_24.GetHbitmap)
+                Case 2020 + 3
+                    Img = Image.FromHbitmap(My.Resources.f1099r_2_23.GetHbitmap)
+                Case 2020 + 2
+                    Img = Image.FromHbitmap(My.Resources.f1099r_2_22.GetHbitmap)
+                Case 2020 + 1
+                    Img = Image.FromHbitmap(My.Resources.f1099r_2_21.GetHbitmap)
+                Case 2020 + 0
+                    Img = Image.FromHbitmap(My.Resources.f1099r_2_20.GetHbitmap)
+            End Select
+            C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+        Else
+            gap = 396
+            need_address_string = True
+        End If
+
+        Dim rec As RectangleF = C1PdfDocument1.PageRectangle
+        Dim sf As New StringFormat
+        Dim _MainSecurityManager As New WELSANOR.MainSecurityManager()
+        Try
+
+            Dim _temp As Long
+            ' Each rectangle is 25 points tall, and text is centred in it vertically. So rec.Y is
+            ' the top of a band whose text baseline sits about 12 points lower. The 1000-point
+            ' width keeps long values from wrapping.
+            sf.LineAlignment = StringAlignment.Center
+            sf.Alignment = StringAlignment.Near
+
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+
+
+            rec = New RectangleF(x, y, 1000, 25)
+            _temp = 0
+            For k As Integer = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1
+
+                ' Hidden (filtered) rows and rows whose tick column is not set are skipped. A
+                ' Nothing cell converts to False.
+                If (Not C1FlexGrid1.Rows(k).Visible) OrElse (Not CBool(C1FlexGrid1(k, 2))) Then Continue For
+                _temp = C1FlexGrid1(k, 1)
+                ' First throws when no row matches. A missing 1099 or vendor record therefore ends
+                ' the whole run through the Catch below.
+                Dim result = db.Main_1099.Where(Function(obj) obj.Id.Equals(_temp)).First
+                If Not result Is Nothing Then
+                    Dim _temp_2 As String
+                    _temp_2 = result.VendorID.ToString()
+                    Dim mVendor As Main_Vendors = (From obj In db.Main_Vendors Where obj.Id.Equals(_temp_2)).First
+                    If mVendor IsNot Nothing Then
+
+                        ' The page break happens before drawing, so the page holds records at
+                        ' RowCounter 0 and 1. Each new page gets the copy background again unless
+                        ' the copy is 2.
+                        If RowCounter = delta Then
+                            RowCounter = 0
+                            C1PdfDocument1.NewPage()
+                            rec = New RectangleF(x, y, 1000, 25)
+                            If g_My1099Copy <> My1099Copy_2 Then
+                                C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+                            End If
+                        End If
+
+                        rec.Y = y + 17 + gap * RowCounter
+                        rec.X = x + 173
+                        ' IIf evaluates both branches, so every field named in these IIf calls is
+                        ' read even when it is not printed.
+                        strAcc = IIf(result.CorrectedReturnForThisYear, corrected_return, "")
+                        If need_address_string Then C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
+                        rec.X = x + 231
+                        strAcc = IIf(result.CheckBox, checked, "")
+                        C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 45
+                        rec.Y = y + 48 + gap * RowCounter
+                        C1PdfDocument1.DrawString(ht_company.Item(1), drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 305
+                        ' Val gives 0 for blank or non-numeric text, so zero, negative and
+                        ' unreadable amounts leave the box empty. For example, 1234.5 prints as
+                        ' "1,234.50".
+                        If Val(result.B1GrossDistribution) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B1GrossDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 45
+                        rec.Y = y + 58 + gap * RowCounter
+                        C1PdfDocument1.DrawString(ht_company.Item(2), drawFont, Brushes.Black, rec, sf)
+
+                        rec.Y = y + 68 + gap * RowCounter
+                        C1PdfDocument1.DrawString(ht_company.Item(3), drawFont, Brushes.Black, rec, sf)
+
+                        rec.Y = y + 78 + gap * RowCounter
+                        C1PdfDocument1.DrawString(ht_company.Item(4), drawFont, Brushes.Black, rec, sf)
+
+                        rec.Y = y + 88 + gap * RowCounter
+                        ' Items 5, 6 and 7 are joined as "5 6, 7" on one line.
+                        C1PdfDocument1.DrawString(ht_company.Item(5) + " " + ht_company.Item(6) + ", " + ht_company.Item(7), drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 305
+                        If Val(result.B2aTaxableAmount) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B2aTaxableAmount), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.Y = y + 110 + gap * RowCounter
+                        rec.X = x + 358
+                        ' When the flag is False the stored text is printed, and when it is True
+                        ' the box stays blank. The same inverted sense applies to the
+                        ' capital-gain, second-TIN and FATCA fields below.
+                        strAcc = IIf(result.CheckBoxTotalDistribution = False, result.B2bTotalDistribution, "")
+                        C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 447
+
+                        strAcc = IIf(result.CheckBoxCapitalGainDistribution = False, result.B2cCapitalGainDistribution, "")
+                        C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 45
+                        rec.Y = y + 160 + gap * RowCounter
+                        ' Item 0 goes in the left TIN box, and the decrypted vendor FederalID goes
+                        ' in the right one.
+                        C1PdfDocument1.DrawString(ht_company.Item(0), drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 165
+                        ' FederalID is stored encrypted and is only decrypted here for drawing.
+                        C1PdfDocument1.DrawString(_MainSecurityManager.StringDecrypt(mVendor.FederalID, g_MSGText), drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 305
+                        If Val(result.B4FederalIncomeTaxWithheld) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B4FederalIncomeTaxWithheld), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 405
+                        If Val(result.B13StateTaxWithheld) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B13StateTaxWithheld), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 45
+                        rec.Y = y + 207 + gap * RowCounter
+                        C1PdfDocument1.DrawString(mVendor.VendorName, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 305
+                        If Val(result.B5Section199ADividends) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B5Section199ADividends), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 405
+                        ' State ID numbers are zero-padded to ten digits. For example, 12345
+                        ' prints as "0000012345".
+                        If Val(result.B14StateIDNumber) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B14StateIDNumber), "#0000000000"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.Y = y + 230 + gap * RowCounter
+                        ' With a single street line, Address1 moves down to the second-line
+                        ' position at 240, so it sits directly above the city line at 267.
+                        If mVendor.Main_AddressInfo.Address2.Length = 0 Then
+                            rec.X = x + 45
+                            rec.Y = y + 240 + gap * RowCounter
+                            C1PdfDocument1.DrawString(mVendor.Main_AddressInfo.Address1, drawFont, Brushes.Black, rec, sf)
+                        Else
+                            rec.X = x + 45
+                            C1PdfDocument1.DrawString(mVendor.Main_AddressInfo.Address1, drawFont, Brushes.Black, rec, sf)
+                            rec.Y = y + 240 + gap * RowCounter
+                            C1PdfDocument1.DrawString(mVendor.Main_AddressInfo.Address2, drawFont, Brushes.Black, rec, sf)
+
+                        End If
+                        rec.Y = y + 245 + gap * RowCounter
+
+                        rec.X = x + 45 + 318
+                        strAcc = IIf(result.CheckBox2nd = False, result.Address_Change_2nd_TIN_Not, "")
+                        C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 305
+                        C1PdfDocument1.DrawString(result.B6NetUnrealizedAppreciation, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 405
+                        If Val(result.B15StateIDNumber) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B15StateIDNumber), "#0000000000"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 45 + 411
+                        C1PdfDocument1.DrawString(result.B10, drawFont, Brushes.Black, rec, sf)
+                        rec.X = x + 45
+                        rec.Y = y + 267 + gap * RowCounter
+                        C1PdfDocument1.DrawString(mVendor.Main_AddressInfo.City + ", " + mVendor.Main_AddressInfo.State + " " + mVendor.Main_AddressInfo.Zip, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 45 + 290
+                        C1PdfDocument1.DrawString(result.B11, drawFont, Brushes.Black, rec, sf)
+                        rec.X = x + 405
+                        If Val(result.B16StateDistribution) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B16StateDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 45
+                        rec.Y = y + 290 + gap * RowCounter
+
+                        rec.X = x + 305
+                        If Val(result.B7DistributionCode) > 0 Then
+                            ' Distribution codes print as at least two digits, so 7 becomes "07".
+                            ' Non-numeric codes give 0 through Val and are not printed.
+                            C1PdfDocument1.DrawString(Format(Val(result.B7DistributionCode), "#00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 405
+                        C1PdfDocument1.DrawString(result.B17LocalIncomeTax, drawFont, Brushes.Black, rec, sf)
+                        rec.X = x + 45 + 460
+
+                        If Val(result.B17LocalDistribution) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B17LocalDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 45
+                        rec.Y = y + 305 + gap * RowCounter
+
+                        If Val(result.B8) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B8), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 165
+                        C1PdfDocument1.DrawString(result.B9aPercentTotalDistribution, drawFont, Brushes.Black, rec, sf)
+
+                        ' The FATCA box is drawn only for tax years after 2015.
+                        If Utility.g_strYear > 2015 Then
+                            rec.X = x + 247
+                            strAcc = IIf(result.CheckBoxFatcaFiling = False, result.FatcaFilingRequirement, "")
+                            C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
+
+                        End If
+
+                        rec.X = x + 305
+                        If Val(result.B12BondTaxCreditEligible) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B12BondTaxCreditEligible), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 405
+                        C1PdfDocument1.DrawString(result.B18LocalIncomeTax, drawFont, Brushes.Black, rec, sf)
+                        rec.X = x + 45 + 460
+                        If Val(result.B18LocalDistribution) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B18LocalDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 45
+                        rec.Y = y + 325 + gap * RowCounter
+                        rec.X = x + 305
+                        If Val(result.B12EmployeeContributions) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B12EmployeeContributions), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 405
+                        C1PdfDocument1.DrawString(result.B10Year, drawFont, Brushes.Black, rec, sf)
+                        rec.X = x + 45 + 460
+                        If Val(result.B12DeemedDistributions) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B12DeemedDistributions), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                        rec.X = x + 45
+                        rec.Y = y + 340 + gap * RowCounter
+                        C1PdfDocument1.DrawString(mVendor.VendorID, drawFont, Brushes.Black, rec, sf)
+                        rec.X = x + 305
+                        If Val(result.B12) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B12), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+                        rec.X = x + 405
+                        C1PdfDocument1.DrawString(result.B18, drawFont, Brushes.Black, rec, sf)
+
+                        rec.X = x + 45 + 460
+
+                        If Val(result.B12a) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.B12a), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        End If
+
+                    End If
+                ' This counts a slot for every record that was found, because it sits outside the
+                ' vendor check.
+                RowCounter += 1
+                End If
+            Next k
+
+
+        Catch ex As Exception
+            MsgBox("PrintPDF:" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+
+
+    End Sub
+
+ End Module
