@@ -26,6 +26,13 @@ namespace WELSANOR
         /// </summary>
         public RegisterClass(System.Runtime.Serialization.SerializationInfo info, System.Runtime.Serialization.StreamingContext context)
         {
+            Value1 = info.GetInt64("Value1");
+            Value2 = info.GetDateTime("Value2");
+            Value3 = info.GetDateTime("Value3");
+            Value4 = info.GetString("Value4");
+            Value5 = info.GetString("Value5");
+            Value6 = info.GetString("Value6");
+            Value7 = info.GetString("Value7");
         }
         /// <summary>
         /// Because of ISerializable, formatters store only what this method adds to info, never the
@@ -33,6 +40,13 @@ namespace WELSANOR
         /// </summary>
         public void GetObjectData(System.Runtime.Serialization.SerializationInfo info, System.Runtime.Serialization.StreamingContext context)
         {
+            info.AddValue("Value1", Value1);
+            info.AddValue("Value2", Value2);
+            info.AddValue("Value3", Value3);
+            info.AddValue("Value4", Value4);
+            info.AddValue("Value5", Value5);
+            info.AddValue("Value6", Value6);
+            info.AddValue("Value7", Value7);
         }
     }
 }
