@@ -387,11 +387,11 @@ Partial Public Class GL_Assets
                 Me.SendPropertyChanging
                 Me._ExpenseAccountGL_ChartOfAccounts.Entity = Nothing
                 If (Not (previousValue) Is Nothing) Then
-                    previousValue.GL_Assets1.Remove(Me)
+                    previousValue.ExpenseAccountRelation.Remove(Me)
                 End If
                 Me._ExpenseAccountGL_ChartOfAccounts.Entity = value
                 If (Not (value) Is Nothing) Then
-                    value.GL_Assets1.Add(Me)
+                    value.ExpenseAccountRelation.Add(Me)
                     Me._ExpenseAccount = value.Id
                 Else
                     Me._ExpenseAccount = CType(Nothing,Long?)

@@ -282,43 +282,43 @@ Public Class Main_Departments
 		Me.SendPropertyChanging
 		' Setting the back reference ties the child to this department. The change notice is
 		' raised first so the tracker sees it before the child changes.
-		entity.Main_Departments1 = Me
+		entity.Main_Departments = Me
 	End Sub
 	
 	Private Sub detach_AR_Customers(entity As AR_Customers)
 		Me.SendPropertyChanging
 		' Clearing the back reference leaves the child with no department.
-		entity.Main_Departments1 = Nothing
+		entity.Main_Departments = Nothing
 	End Sub
 	
 	Private Sub attach_AR_SecondLocation(entity As AR_SecondLocation)
 		Me.SendPropertyChanging
-		entity.Main_Departments1 = Me
+		entity.Main_Departments = Me
 	End Sub
 	
 	Private Sub detach_AR_SecondLocation(entity As AR_SecondLocation)
 		Me.SendPropertyChanging
-		entity.Main_Departments1 = Nothing
+		entity.Main_Departments = Nothing
 	End Sub
 	
 	Private Sub attach_GL_Budget(entity As GL_Budget)
 		Me.SendPropertyChanging
-		entity.Main_Departments1 = Me
+		entity.Main_Departments = Me
 	End Sub
 	
 	Private Sub detach_GL_Budget(entity As GL_Budget)
 		Me.SendPropertyChanging
-		entity.Main_Departments1 = Nothing
+		entity.Main_Departments = Nothing
 	End Sub
 	
 	Private Sub attach_GL_Master(entity As GL_Master)
 		Me.SendPropertyChanging
-		entity.Main_Departments1 = Me
+		entity.Main_Departments = Me
 	End Sub
 	
 	Private Sub detach_GL_Master(entity As GL_Master)
 		Me.SendPropertyChanging
-		entity.Main_Departments1 = Nothing
+		entity.Main_Departments = Nothing
 	End Sub
 	
 	Private Sub attach_PR_EmployeePayDefault(entity As PR_EmployeePayDefault)

@@ -170,11 +170,11 @@ Public Class PR_DeductionInformation
 				Me.SendPropertyChanging
 				If (Not (previousValue) Is Nothing) Then
 					Me._Main_CheckRegister.Entity = Nothing
-					previousValue.PR_DeductionInformations.Remove(Me)
+					previousValue.PR_DeductionInformation.Remove(Me)
 				End If
 				Me._Main_CheckRegister.Entity = value
 				If (Not (value) Is Nothing) Then
-					value.PR_DeductionInformations.Add(Me)
+					value.PR_DeductionInformation.Add(Me)
 					Me._PostID = value.Id
 				Else
 					Me._PostID = CType(Nothing,System.Nullable(Of Long))
@@ -200,11 +200,11 @@ Public Class PR_DeductionInformation
 				Me.SendPropertyChanging
 				If (Not (previousValue) Is Nothing) Then
 					Me._PR_Descriptions.Entity = Nothing
-					previousValue.PR_DeductionInformations.Remove(Me)
+					previousValue.PR_DeductionInformation.Remove(Me)
 				End If
 				Me._PR_Descriptions.Entity = value
 				If (Not (value) Is Nothing) Then
-					value.PR_DeductionInformations.Add(Me)
+					value.PR_DeductionInformation.Add(Me)
 					Me._IdDescription = value.Id
 				Else
 					Me._IdDescription = CType(Nothing,System.Nullable(Of Long))
@@ -228,11 +228,11 @@ Public Class PR_DeductionInformation
 				Me.SendPropertyChanging
 				If (Not (previousValue) Is Nothing) Then
 					Me._PR_LocalityCode.Entity = Nothing
-					previousValue.PR_DeductionInformations.Remove(Me)
+					previousValue.PR_DeductionInformation.Remove(Me)
 				End If
 				Me._PR_LocalityCode.Entity = value
 				If (Not (value) Is Nothing) Then
-					value.PR_DeductionInformations.Add(Me)
+					value.PR_DeductionInformation.Add(Me)
 					Me._LocalID = value.Id
 				Else
 					Me._LocalID = CType(Nothing,System.Nullable(Of Long))

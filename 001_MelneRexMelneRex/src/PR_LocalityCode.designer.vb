@@ -334,12 +334,12 @@ Partial Public Class PR_LocalityCode
 
     Private Sub attach_OtherLocalID(entity As PR_EmployeeInfo)
         Me.SendPropertyChanging()
-        entity.PR_LocalityCode2 = Me
+        entity.OtherLocalID = Me
     End Sub
 
     Private Sub detach_OtherLocalID(entity As PR_EmployeeInfo)
         Me.SendPropertyChanging()
-        entity.PR_LocalityCode2 = Nothing
+        entity.OtherLocalID = Nothing
     End Sub
 
     Private Sub attach_OtherLocalID1(entity As PR_PayInformation)

@@ -376,12 +376,12 @@ Public Class PR_PayType
 				Me._PR_Descriptions.Entity = Nothing
 				If ((Not (previousValue) Is Nothing)  _
 							= true) Then
-					previousValue.PR_PayTypes.Remove(Me)
+					previousValue.PR_PayType.Remove(Me)
 				End If
 				Me._PR_Descriptions.Entity = value
 				If ((Not (value) Is Nothing)  _
 							= true) Then
-					value.PR_PayTypes.Add(Me)
+					value.PR_PayType.Add(Me)
 					' The key field is written directly rather than through IdDescription, so
 					' only "PR_Descriptions" is reported for this change, not "IdDescription".
 					Me._IdDescription = value.Id

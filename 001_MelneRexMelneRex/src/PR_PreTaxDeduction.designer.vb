@@ -423,12 +423,12 @@ Public Class PR_PreTaxDeduction
                 If ((previousValue Is Nothing)  _
                             = false) Then
                     Me._PR_Descriptions.Entity = Nothing
-                    previousValue.PR_PreTaxDeductions.Remove(Me)
+                    previousValue.PR_PreTaxDeduction.Remove(Me)
                 End If
                 Me._PR_Descriptions.Entity = value
                 If ((value Is Nothing)  _
                             = false) Then
-                    value.PR_PreTaxDeductions.Add(Me)
+                    value.PR_PreTaxDeduction.Add(Me)
                     Me._IdDescription = value.Id
                 Else
                     Me._IdDescription = CType(Nothing,Long?)

@@ -1000,14 +1000,19 @@ Public Class PR_W2Information
 			Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
 			If ((previousValue Is newValue)  _
 						= false) Then
+				Me.SendPropertyChanging
 				If (Not (previousValue) Is Nothing) Then
 					Me._PR_EmployeeInfo.Entity = Nothing
-					previousValue.PR_W2Information = Nothing
+					previousValue.PR_W2Information.Remove(Me)
 				End If
 				Me._PR_EmployeeInfo.Entity = newValue
 				If (Not (newValue) Is Nothing) Then
-					newValue.PR_W2Information = Me
+					newValue.PR_W2Information.Add(Me)
+					Me._EmpID = newValue.Id
+				Else
+					Me._EmpID = Nothing
 				End If
+				Me.SendPropertyChanged("PR_EmployeeInfo")
 			End If
 			
 		End Set

@@ -206,14 +206,14 @@ Public Class PR_TaxDepositPayeeInformation
         ' Tell the change tracker this payee is changing before the child's reference is
         ' altered.
         Me.SendPropertyChanging()
-        entity.PayeeInfo = Me
+        entity.PR_TaxDepositPayeeInformation = Me
 
     End Sub
 
     Private Sub detach_PR_TaxInformation(ByVal entity As PR_TaxInformation)
         Me.SendPropertyChanging()
-        ' Clearing PayeeInfo detaches the child from this payee.
-        entity.PayeeInfo = Nothing
+        ' Clearing PR_TaxDepositPayeeInformation detaches the child from this payee.
+        entity.PR_TaxDepositPayeeInformation = Nothing
 
     End Sub
 
