@@ -35,8 +35,26 @@ namespace C1.Win.C1FlexGrid
             }
         }
 
+        public MultiColumnDictionary(string itemList, int displayColumn) : this(itemList, displayColumn, false) { }
+
         /// <summary>The column of each item that the grid shows.</summary>
         public int DisplayColumn { get; set; }
+
+        /// <summary>Sets the item at a position: the position is its key.</summary>
+        public void Insert(int index, string item) => this[index] = item;
+
+        /// <summary>The items by position (Clear, Insert, Add), as the parts fill a list.</summary>
+        public ItemCollection Items => new ItemCollection(this);
+
+        public sealed class ItemCollection
+        {
+            private readonly MultiColumnDictionary _map;
+            internal ItemCollection(MultiColumnDictionary map) { _map = map; }
+            public int Count => _map.Count;
+            public void Clear() => _map.Clear();
+            public void Insert(int index, object item) => _map[index] = item;
+            public int Add(object item) { int key = _map.Count; _map[key] = item; return key; }
+        }
 
         /// <summary>The text shown for a value: its display column, or its last column if it has fewer.</summary>
         internal string DisplayText(object value)
