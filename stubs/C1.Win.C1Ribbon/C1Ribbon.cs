@@ -224,7 +224,7 @@ namespace C1.Win.C1Ribbon
             {
                 Dock = DockStyle.Fill,
                 GripStyle = ToolStripGripStyle.Hidden,
-                RenderMode = ToolStripRenderMode.System,
+                Renderer = FlatRenderer.Instance,
                 CanOverflow = false,
             };
             Controls.Add(strip);

@@ -21,6 +21,14 @@ namespace C1.Win.C1Ribbon
         void ItemClicked(RibbonItem item);
     }
 
+    /// <summary>Draws tool strips without their border line.</summary>
+    internal sealed class FlatRenderer : ToolStripSystemRenderer
+    {
+        internal static readonly FlatRenderer Instance = new FlatRenderer();
+
+        protected override void OnRenderToolStripBorder(ToolStripRenderEventArgs e) { }
+    }
+
     public abstract class RibbonItem : Component
     {
         string text = "";
@@ -111,6 +119,32 @@ namespace C1.Win.C1Ribbon
 
         /// <summary>Makes the tool strip items that show this item at the given place.</summary>
         internal virtual ToolStripItem[] CreateViews(Place place, ISet<RibbonItem> shown) => new ToolStripItem[0];
+
+        /// <summary>Makes a control that shows this item in a group, for items that are no tool strip item.</summary>
+        internal virtual Control CreateControlView(ISet<RibbonItem> shown) => null;
+
+        /// <summary>A caption and a control side by side, as an item shows in a group.</summary>
+        internal static FlowLayoutPanel LabelledBox(Control control)
+        {
+            var box = new FlowLayoutPanel { AutoSize = true, WrapContents = false, Margin = new Padding(3, 6, 3, 3) };
+            box.Controls.Add(new Label { AutoSize = true, Anchor = AnchorStyles.Left });
+            control.Anchor = AnchorStyles.Left;
+            box.Controls.Add(control);
+            return box;
+        }
+
+        /// <summary>Shows caption text, width and font on the label of a <see cref="LabelledBox"/>.</summary>
+        internal void ApplyLabel(Label l, string label, int labelWidth, Font font)
+        {
+            l.Text = label;
+            l.Visible = label.Length > 0;
+            if (font != null) l.Font = font;
+            if (labelWidth > 0)
+            {
+                l.AutoSize = false;
+                l.Width = labelWidth;
+            }
+        }
 
         internal void Register(object view, Place place, ISet<RibbonItem> shown)
         {
@@ -431,16 +465,7 @@ namespace C1.Win.C1Ribbon
         /// <summary>A panel with the group's items on a tool strip and its caption below.</summary>
         internal Control CreatePanel(ISet<RibbonItem> shown)
         {
-            var strip = new ToolStrip
-            {
-                Dock = DockStyle.Fill,
-                GripStyle = ToolStripGripStyle.Hidden,
-                ImageScalingSize = new Size(32, 32),
-                CanOverflow = false,
-                BackColor = Color.Transparent,
-                RenderMode = ToolStripRenderMode.System,
-            };
-            strip.Items.AddRange(ViewsOf(Items, Place.Group, shown).ToArray());
+            var content = new FlowLayoutPanel { Dock = DockStyle.Fill, WrapContents = false, Padding = new Padding(2, 2, 2, 0) };
             var caption = new Label
             {
                 Dock = DockStyle.Bottom,
@@ -448,15 +473,60 @@ namespace C1.Win.C1Ribbon
                 ForeColor = SystemColors.GrayText,
                 AutoSize = false,
             };
-            var panel = new Panel { Padding = new Padding(2, 2, 3, 0), Margin = new Padding(0, 2, 2, 2), Tag = caption };
+            caption.Height = caption.Font.Height + 4;
+            var panel = new Panel { Margin = new Padding(0, 2, 2, 2), Padding = new Padding(0, 0, 1, 0), Tag = caption };
             panel.Paint += (s, e) =>
                 e.Graphics.DrawLine(SystemPens.ControlDark, panel.Width - 1, 4, panel.Width - 1, panel.Height - 4);
-            panel.Controls.Add(strip);
+            panel.Controls.Add(content);
             panel.Controls.Add(caption);
-            caption.Height = caption.Font.Height + 4;
-            var width = Math.Max(strip.PreferredSize.Width, TextRenderer.MeasureText(Text, caption.Font).Width + 8);
-            panel.Width = width + panel.Padding.Horizontal;
+
+            // The group is as wide as its strips and boxes; the strips are as high as the group, so
+            // a large image sits above its text.
+            EventHandler fit = (s, e) =>
+            {
+                int w = content.Padding.Horizontal;
+                foreach (Control c in content.Controls) w += c.Width + c.Margin.Horizontal;
+                panel.Width = Math.Max(w, TextRenderer.MeasureText(Text, caption.Font).Width + 4) + 3;
+            };
+            content.Resize += (s, e) =>
+            {
+                foreach (Control c in content.Controls)
+                    if (c is ToolStrip) c.Height = content.ClientSize.Height - content.Padding.Vertical;
+            };
+            caption.TextChanged += fit;
+
+            ToolStrip strip = null;
+            foreach (var item in Items)
+            {
+                var control = item.CreateControlView(shown);
+                if (control != null) strip = null;
+                else if (strip == null)
+                {
+                    control = strip = new ToolStrip
+                    {
+                        AutoSize = false,
+                        GripStyle = ToolStripGripStyle.Hidden,
+                        ImageScalingSize = new Size(32, 32),
+                        CanOverflow = false,
+                        Renderer = FlatRenderer.Instance,
+                        Margin = Padding.Empty,
+                    };
+                    strip.Layout += (s, e) =>
+                    {
+                        var t = (ToolStrip)s;
+                        var w = t.GetPreferredSize(Size.Empty).Width;
+                        if (w != t.Width) t.Width = w;
+                    };
+                }
+                if (control != null)
+                {
+                    control.SizeChanged += fit;
+                    content.Controls.Add(control);
+                }
+                if (strip != null) strip.Items.AddRange(item.CreateViews(Place.Group, shown));
+            }
             Register(panel, Place.Group, shown);
+            fit(null, null);
             return panel;
         }
 
@@ -612,11 +682,10 @@ namespace C1.Win.C1Ribbon
         internal override void OnItemsChanged()
         {
             if (selectedIndex >= Items.Count) selectedIndex = -1;
-            foreach (var v in Views)
-                if (v is ToolStripComboBox c) FillList(c);
+            foreach (var v in Views) FillList((ComboBox)((Control)v).Controls[1]);
         }
 
-        void FillList(ToolStripComboBox c)
+        void FillList(ComboBox c)
         {
             syncing = true;
             c.Items.Clear();
@@ -625,10 +694,10 @@ namespace C1.Win.C1Ribbon
             syncing = false;
         }
 
-        internal override ToolStripItem[] CreateViews(Place place, ISet<RibbonItem> shown)
+        internal override Control CreateControlView(ISet<RibbonItem> shown)
         {
-            var caption = new ToolStripLabel();
-            var combo = new ToolStripComboBox();
+            var combo = new ComboBox();
+            var box = LabelledBox(combo);
             FillList(combo);
             combo.SelectedIndexChanged += (s, e) =>
             {
@@ -643,37 +712,24 @@ namespace C1.Win.C1Ribbon
                     syncing = false;
                 }
             };
-            Register(caption, place, shown);
-            Register(combo, place, shown);
-            return new ToolStripItem[] { caption, combo };
+            Register(box, Place.Group, shown);
+            return box;
         }
 
         internal override void Apply(object view)
         {
             base.Apply(view);
-            if (view is ToolStripComboBox c)
-            {
-                syncing = true;
-                c.DropDownStyle = dropDownStyle == RibbonComboBoxStyle.DropDownList ? ComboBoxStyle.DropDownList : ComboBoxStyle.DropDown;
-                if (font != null) c.Font = font;
-                c.MaxLength = maxLength;
-                if (textAreaWidth > 0) c.Size = new Size(textAreaWidth, c.Height);
-                if (c.SelectedIndex != selectedIndex) c.SelectedIndex = selectedIndex;
-                if (selectedIndex < 0 && dropDownStyle == RibbonComboBoxStyle.DropDown) c.Text = Text;
-                c.ToolTipText = ToolTip.Length > 0 ? ToolTip : null;
-                syncing = false;
-            }
-            else if (view is ToolStripLabel l)
-            {
-                l.Text = label;
-                l.Available = Visible && label.Length > 0;
-                if (font != null) l.Font = font;
-                if (labelWidth > 0)
-                {
-                    l.AutoSize = false;
-                    l.Size = new Size(labelWidth, l.Height);
-                }
-            }
+            var box = (Control)view;
+            var c = (ComboBox)box.Controls[1];
+            syncing = true;
+            c.DropDownStyle = dropDownStyle == RibbonComboBoxStyle.DropDownList ? ComboBoxStyle.DropDownList : ComboBoxStyle.DropDown;
+            if (font != null) c.Font = font;
+            c.MaxLength = maxLength;
+            c.Width = textAreaWidth > 0 ? textAreaWidth : 120;
+            if (c.SelectedIndex != selectedIndex) c.SelectedIndex = selectedIndex;
+            if (selectedIndex < 0 && dropDownStyle == RibbonComboBoxStyle.DropDown) c.Text = Text;
+            syncing = false;
+            ApplyLabel((Label)box.Controls[0], label, labelWidth, font);
         }
     }
 
@@ -709,8 +765,8 @@ namespace C1.Win.C1Ribbon
             {
                 minimum = value;
                 if (maximum < value) maximum = value;
-                UpdateViews();
                 if (this.value < value) Value = value;
+                else UpdateViews();
             }
         }
 
@@ -721,8 +777,8 @@ namespace C1.Win.C1Ribbon
             {
                 maximum = value;
                 if (minimum > value) minimum = value;
-                UpdateViews();
                 if (this.value > value) Value = value;
+                else UpdateViews();
             }
         }
 
@@ -765,45 +821,32 @@ namespace C1.Win.C1Ribbon
             set { foreColorTextBox = value; UpdateViews(); }
         }
 
-        internal override ToolStripItem[] CreateViews(Place place, ISet<RibbonItem> shown)
+        internal override Control CreateControlView(ISet<RibbonItem> shown)
         {
-            var caption = new ToolStripLabel();
-            var box = new NumericUpDown { Width = 80, TextAlign = HorizontalAlignment.Right };
-            var host = new ToolStripControlHost(box);
-            box.ValueChanged += (s, e) =>
+            var number = new NumericUpDown();
+            var box = LabelledBox(number);
+            number.ValueChanged += (s, e) =>
             {
-                if (!syncing) Value = box.Value;
+                if (!syncing) Value = number.Value;
             };
-            Register(caption, place, shown);
-            Register(host, place, shown);
-            return new ToolStripItem[] { caption, host };
+            Register(box, Place.Group, shown);
+            return box;
         }
 
         internal override void Apply(object view)
         {
             base.Apply(view);
-            if (view is ToolStripControlHost h && h.Control is NumericUpDown box)
-            {
-                syncing = true;
-                box.Minimum = minimum;
-                box.Maximum = maximum;
-                box.Value = value;
-                if (font != null) box.Font = font;
-                if (!foreColorTextBox.IsEmpty) box.ForeColor = foreColorTextBox;
-                h.ToolTipText = ToolTip.Length > 0 ? ToolTip : null;
-                syncing = false;
-            }
-            else if (view is ToolStripLabel l)
-            {
-                l.Text = label;
-                l.Available = Visible && label.Length > 0;
-                if (font != null) l.Font = font;
-                if (labelWidth > 0)
-                {
-                    l.AutoSize = false;
-                    l.Size = new Size(labelWidth, l.Height);
-                }
-            }
+            var box = (Control)view;
+            var number = (NumericUpDown)box.Controls[1];
+            syncing = true;
+            number.Minimum = minimum;
+            number.Maximum = maximum;
+            number.Value = value;
+            if (font != null) number.Font = font;
+            if (!foreColorTextBox.IsEmpty) number.ForeColor = foreColorTextBox;
+            number.Width = TextRenderer.MeasureText(maximum.ToString("0", CultureInfo.InvariantCulture), number.Font).Width + 30;
+            syncing = false;
+            ApplyLabel((Label)box.Controls[0], label, labelWidth, font);
         }
     }
 
