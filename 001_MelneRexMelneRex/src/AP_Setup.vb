@@ -143,7 +143,11 @@ Public Class AP_Setup
             Return Me._Id
         End Get
         Set(ByVal value As Long)
-            Me._Id = value
+            If Me._Id <> value Then
+                Call Me.SendPropertyChanging()
+                Me._Id = value
+                Call Me.SendPropertyChanged("Id")
+            End If
         End Set
     End Property
 

@@ -90,12 +90,10 @@ Public Class AR_Customers
             Return Me._Terms
         End Get
         Set
-            ' VB string equality treats Nothing and "" as equal, so assigning "" to a Nothing
-            ' field (or Nothing to "") leaves the field unchanged; the same holds for the other
-            ' string setters.
-            If ((Me._Terms = value)  _
-                        = False) Then
+            If (String.Equals(Me._Terms, value) = false) Then
+                Me.SendPropertyChanging
                 Me._Terms = value
+                Me.SendPropertyChanged("Terms")
             End If
         End Set
     End Property
@@ -106,9 +104,10 @@ Public Class AR_Customers
             Return Me._TypeCode
         End Get
         Set
-            If ((Me._TypeCode = value)  _
-                        = False) Then
+            If (String.Equals(Me._TypeCode, value) = false) Then
+                Me.SendPropertyChanging
                 Me._TypeCode = value
+                Me.SendPropertyChanged("TypeCode")
             End If
         End Set
     End Property
@@ -119,11 +118,10 @@ Public Class AR_Customers
             Return Me._SalesTaxStatus
         End Get
         Set
-            ' Assigns whenever the new value differs, and always when no value is stored yet;
-            ' Nullable Equals treats two Nothing values as equal.
-            If ((Me._SalesTaxStatus.Equals(value) = False)  _
-                        OrElse (Me._SalesTaxStatus.HasValue = False)) Then
+            If (Me._SalesTaxStatus.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._SalesTaxStatus = value
+                Me.SendPropertyChanged("SalesTaxStatus")
             End If
         End Set
     End Property
@@ -138,9 +136,10 @@ Public Class AR_Customers
             Return Me._CurrentBalance
         End Get
         Set
-            If ((Me._CurrentBalance.Equals(value) = False)  _
-                        OrElse (Me._CurrentBalance.HasValue = False)) Then
+            If (Me._CurrentBalance.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._CurrentBalance = value
+                Me.SendPropertyChanged("CurrentBalance")
             End If
         End Set
     End Property
@@ -151,9 +150,10 @@ Public Class AR_Customers
             Return Me._CreditLimit
         End Get
         Set
-            If ((Me._CreditLimit.Equals(value) = False)  _
-                        OrElse (Me._CreditLimit.HasValue = False)) Then
+            If (Me._CreditLimit.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._CreditLimit = value
+                Me.SendPropertyChanged("CreditLimit")
             End If
         End Set
     End Property
@@ -164,9 +164,10 @@ Public Class AR_Customers
             Return Me._BillingCycle
         End Get
         Set
-            If ((Me._BillingCycle.Equals(value) = False)  _
-                        OrElse (Me._BillingCycle.HasValue = False)) Then
+            If (Me._BillingCycle.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._BillingCycle = value
+                Me.SendPropertyChanged("BillingCycle")
             End If
         End Set
     End Property
@@ -180,9 +181,10 @@ Public Class AR_Customers
             Return Me._Comment
         End Get
         Set
-            If ((Me._Comment = value)  _
-                        = False) Then
+            If (String.Equals(Me._Comment, value) = false) Then
+                Me.SendPropertyChanging
                 Me._Comment = value
+                Me.SendPropertyChanged("Comment")
             End If
         End Set
     End Property
@@ -193,9 +195,10 @@ Public Class AR_Customers
             Return Me._SuppressStatements
         End Get
         Set
-            If ((Me._SuppressStatements.Equals(value) = False)  _
-                        OrElse (Me._SuppressStatements.HasValue = False)) Then
+            If (Me._SuppressStatements.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._SuppressStatements = value
+                Me.SendPropertyChanged("SuppressStatements")
             End If
         End Set
     End Property
@@ -211,8 +214,10 @@ Public Class AR_Customers
         End Get
         Set
             If ((Me._Id = value)  _
-                        = False) Then
+                        = false) Then
+                Me.SendPropertyChanging
                 Me._Id = value
+                Me.SendPropertyChanged("Id")
             End If
         End Set
     End Property
@@ -226,9 +231,10 @@ Public Class AR_Customers
             Return Me._CustomerName
         End Get
         Set
-            If ((Me._CustomerName = value)  _
-                        = False) Then
+            If (String.Equals(Me._CustomerName, value) = false) Then
+                Me.SendPropertyChanging
                 Me._CustomerName = value
+                Me.SendPropertyChanged("CustomerName")
             End If
         End Set
     End Property
@@ -239,9 +245,10 @@ Public Class AR_Customers
             Return Me._CustomerActive
         End Get
         Set
-            If ((Me._CustomerActive.Equals(value) = False)  _
-                        OrElse (Me._CustomerActive.HasValue = False)) Then
+            If (Me._CustomerActive.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._CustomerActive = value
+                Me.SendPropertyChanged("CustomerActive")
             End If
         End Set
     End Property
@@ -255,9 +262,10 @@ Public Class AR_Customers
             Return Me._IdSalesTaxes
         End Get
         Set
-            If ((Me._IdSalesTaxes.Equals(value) = False)  _
-                        OrElse (Me._IdSalesTaxes.HasValue = False)) Then
+            If (Me._IdSalesTaxes.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._IdSalesTaxes = value
+                Me.SendPropertyChanged("IdSalesTaxes")
             End If
         End Set
     End Property
@@ -271,9 +279,10 @@ Public Class AR_Customers
             Return Me._IdDepartment
         End Get
         Set
-            If ((Me._IdDepartment.Equals(value) = False)  _
-                        OrElse (Me._IdDepartment.HasValue = False)) Then
+            If (Me._IdDepartment.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._IdDepartment = value
+                Me.SendPropertyChanged("IdDepartment")
             End If
         End Set
     End Property
@@ -287,9 +296,10 @@ Public Class AR_Customers
             Return Me._IdAddress
         End Get
         Set
-            If ((Me._IdAddress.Equals(value) = False)  _
-                        OrElse (Me._IdAddress.HasValue = False)) Then
+            If (Me._IdAddress.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._IdAddress = value
+                Me.SendPropertyChanged("IdAddress")
             End If
         End Set
     End Property
@@ -300,9 +310,10 @@ Public Class AR_Customers
             Return Me._CustomerCode
         End Get
         Set
-            If ((Me._CustomerCode = value)  _
-                        = False) Then
+            If (String.Equals(Me._CustomerCode, value) = false) Then
+                Me.SendPropertyChanging
                 Me._CustomerCode = value
+                Me.SendPropertyChanged("CustomerCode")
             End If
         End Set
     End Property
@@ -313,9 +324,10 @@ Public Class AR_Customers
             Return Me._CreateDate
         End Get
         Set
-            If ((Me._CreateDate.Equals(value) = False)  _
-                        OrElse (Me._CreateDate.HasValue = False)) Then
+            If (Me._CreateDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._CreateDate = value
+                Me.SendPropertyChanged("CreateDate")
             End If
         End Set
     End Property
@@ -326,9 +338,10 @@ Public Class AR_Customers
             Return Me._ChangedDate
         End Get
         Set
-            If ((Me._ChangedDate.Equals(value) = False)  _
-                        OrElse (Me._ChangedDate.HasValue = False)) Then
+            If (Me._ChangedDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._ChangedDate = value
+                Me.SendPropertyChanged("ChangedDate")
             End If
         End Set
     End Property
@@ -339,9 +352,10 @@ Public Class AR_Customers
             Return Me._LastActivityDate
         End Get
         Set
-            If ((Me._LastActivityDate.Equals(value) = False)  _
-                        OrElse (Me._LastActivityDate.HasValue = False)) Then
+            If (Me._LastActivityDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._LastActivityDate = value
+                Me.SendPropertyChanged("LastActivityDate")
             End If
         End Set
     End Property
@@ -352,9 +366,10 @@ Public Class AR_Customers
             Return Me._LastStatementDate
         End Get
         Set
-            If ((Me._LastStatementDate.Equals(value) = False)  _
-                        OrElse (Me._LastStatementDate.HasValue = False)) Then
+            If (Me._LastStatementDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._LastStatementDate = value
+                Me.SendPropertyChanged("LastStatementDate")
             End If
         End Set
     End Property
@@ -366,12 +381,36 @@ Public Class AR_Customers
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_Main_AddressInfo", ThisKey:="IdAddress,IdAddress,IdAddress,IdAddress,IdAddress,IdAddress", OtherKey:="Id,Id,Id,Id,Id,Id", IsForeignKey:=true)>  _
     Public Property Main_AddressInfo() As Main_AddressInfo
         Get
-            ' Reading Entity may load the address row through the DataContext the first time it is
-            ' used.
             Return Me._Main_AddressInfo.Entity
         End Get
         Set
-            Me._Main_AddressInfo.Entity = value
+            Dim previousValue As Main_AddressInfo = Me._Main_AddressInfo.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._Main_AddressInfo.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._Main_AddressInfo.Entity = Nothing
+                    previousValue.AR_Customers.Remove(Me)
+                End If
+                Me._Main_AddressInfo.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.AR_Customers.Add(Me)
+                    Me._IdAddress = value.Id
+                    Me._IdAddress = value.Id
+                    Me._IdAddress = value.Id
+                    Me._IdAddress = value.Id
+                    Me._IdAddress = value.Id
+                    Me._IdAddress = value.Id
+                Else
+                    Me._IdAddress = CType(Nothing, Nullable(Of Long))
+                    Me._IdAddress = CType(Nothing, Nullable(Of Long))
+                    Me._IdAddress = CType(Nothing, Nullable(Of Long))
+                    Me._IdAddress = CType(Nothing, Nullable(Of Long))
+                    Me._IdAddress = CType(Nothing, Nullable(Of Long))
+                    Me._IdAddress = CType(Nothing, Nullable(Of Long))
+                End If
+                Me.SendPropertyChanged("Main_AddressInfo")
+            End If
         End Set
     End Property
     
@@ -453,7 +492,31 @@ Public Class AR_Customers
             Return Me._Main_Departments.Entity
         End Get
         Set
-            Me._Main_Departments.Entity = value
+            Dim previousValue As Main_Departments = Me._Main_Departments.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._Main_Departments.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._Main_Departments.Entity = Nothing
+                    previousValue.AR_Customers.Remove(Me)
+                End If
+                Me._Main_Departments.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.AR_Customers.Add(Me)
+                    Me._IdDepartment = value.Id
+                    Me._IdDepartment = value.Id
+                    Me._IdDepartment = value.Id
+                    Me._IdDepartment = value.Id
+                    Me._IdDepartment = value.Id
+                Else
+                    Me._IdDepartment = CType(Nothing, Nullable(Of Long))
+                    Me._IdDepartment = CType(Nothing, Nullable(Of Long))
+                    Me._IdDepartment = CType(Nothing, Nullable(Of Long))
+                    Me._IdDepartment = CType(Nothing, Nullable(Of Long))
+                    Me._IdDepartment = CType(Nothing, Nullable(Of Long))
+                End If
+                Me.SendPropertyChanged("Main_Departments")
+            End If
         End Set
     End Property
     
@@ -466,7 +529,25 @@ Public Class AR_Customers
             Return Me._AR_SalesTaxes.Entity
         End Get
         Set
-            Me._AR_SalesTaxes.Entity = value
+            Dim previousValue As AR_SalesTaxes = Me._AR_SalesTaxes.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._AR_SalesTaxes.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._AR_SalesTaxes.Entity = Nothing
+                    previousValue.AR_Customers.Remove(Me)
+                End If
+                Me._AR_SalesTaxes.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.AR_Customers.Add(Me)
+                    Me._IdSalesTaxes = value.Id
+                    Me._IdSalesTaxes = value.Id
+                Else
+                    Me._IdSalesTaxes = CType(Nothing, Nullable(Of Long))
+                    Me._IdSalesTaxes = CType(Nothing, Nullable(Of Long))
+                End If
+                Me.SendPropertyChanged("AR_SalesTaxes")
+            End If
         End Set
     End Property
     

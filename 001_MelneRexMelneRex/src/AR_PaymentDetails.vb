@@ -49,9 +49,15 @@ Partial Public Class AR_PaymentDetails
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true)>  _
     Public Property Id As Long
         Get
-            Return 0L
+            Return Me._Id
         End Get
         Set
+            If ((Me._Id = value)  _
+                        = false) Then
+                Me.SendPropertyChanging
+                Me._Id = value
+                Me.SendPropertyChanged("Id")
+            End If
         End Set
     End Property
 
@@ -61,6 +67,11 @@ Partial Public Class AR_PaymentDetails
             Return Me._PaymentType
         End Get
         Set
+            If (Me._PaymentType.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._PaymentType = value
+                Me.SendPropertyChanged("PaymentType")
+            End If
         End Set
     End Property
 
@@ -70,6 +81,14 @@ Partial Public Class AR_PaymentDetails
             Return Me._InvoiceID
         End Get
         Set
+            If (Me._InvoiceID.Equals(value) = false) Then
+                If Me._AR_Invoices.HasLoadedOrAssignedValue Then
+                    Throw New ForeignKeyReferenceAlreadyHasValueException()
+                End If
+                Me.SendPropertyChanging
+                Me._InvoiceID = value
+                Me.SendPropertyChanged("InvoiceID")
+            End If
         End Set
     End Property
 
@@ -79,6 +98,14 @@ Partial Public Class AR_PaymentDetails
             Return Me._PaymentID
         End Get
         Set
+            If (Me._PaymentID.Equals(value) = false) Then
+                If Me._AR_Payments.HasLoadedOrAssignedValue Then
+                    Throw New ForeignKeyReferenceAlreadyHasValueException()
+                End If
+                Me.SendPropertyChanging
+                Me._PaymentID = value
+                Me.SendPropertyChanged("PaymentID")
+            End If
         End Set
     End Property
 
@@ -92,6 +119,11 @@ Partial Public Class AR_PaymentDetails
             Return Me._OpenPayment
         End Get
         Set
+            If (Me._OpenPayment.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._OpenPayment = value
+                Me.SendPropertyChanged("OpenPayment")
+            End If
         End Set
     End Property
 
@@ -105,15 +137,39 @@ Partial Public Class AR_PaymentDetails
             Return Me._PaymentAmount
         End Get
         Set
+            If (Me._PaymentAmount.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._PaymentAmount = value
+                Me.SendPropertyChanged("PaymentAmount")
+            End If
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="InvoiceID", Storage:="_AR_Invoices", ThisKey:="InvoiceID,InvoiceID", OtherKey:="Id,Id", IsForeignKey:=true)>  _
     Public Property AR_Invoices As AR_Invoices
         Get
-            Return Nothing
+            Return Me._AR_Invoices.Entity
         End Get
         Set
+            Dim previousValue As AR_Invoices = Me._AR_Invoices.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._AR_Invoices.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._AR_Invoices.Entity = Nothing
+                    previousValue.AR_PaymentDetails.Remove(Me)
+                End If
+                Me._AR_Invoices.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.AR_PaymentDetails.Add(Me)
+                    Me._InvoiceID = value.Id
+                    Me._InvoiceID = value.Id
+                Else
+                    Me._InvoiceID = CType(Nothing, System.Nullable(Of Long))
+                    Me._InvoiceID = CType(Nothing, System.Nullable(Of Long))
+                End If
+                Me.SendPropertyChanged("AR_Invoices")
+            End If
         End Set
     End Property
 
@@ -124,15 +180,40 @@ Partial Public Class AR_PaymentDetails
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="PaymentID", Storage:="_AR_Payments", ThisKey:="PaymentID", OtherKey:="Id", IsForeignKey:=true)>  _
     Public Property AR_Payments As AR_Payments
         Get
-            Return Nothing
+            Return Me._AR_Payments.Entity
         End Get
         Set
+            Dim previousValue As AR_Payments = Me._AR_Payments.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._AR_Payments.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._AR_Payments.Entity = Nothing
+                    previousValue.AR_PaymentDetails.Remove(Me)
+                End If
+                Me._AR_Payments.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.AR_PaymentDetails.Add(Me)
+                    Me._PaymentID = value.Id
+                Else
+                    Me._PaymentID = CType(Nothing, System.Nullable(Of Long))
+                End If
+                Me.SendPropertyChanged("AR_Payments")
+            End If
         End Set
     End Property
 
     Protected Overridable Sub SendPropertyChanging()
+        If ((Not (Me.PropertyChangingEvent) Is Nothing)  _
+                    = true) Then
+            RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+        End If
     End Sub
 
     Protected Overridable Sub SendPropertyChanged(ByVal propertyName As [String])
+        If ((Not (Me.PropertyChangedEvent) Is Nothing)  _
+                    = true) Then
+            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+        End If
     End Sub
 End Class

@@ -58,7 +58,11 @@ Partial Public Class AR_RecurringChargesInfo
 	Private _AR_RecurringChargesDetails As System.Data.Linq.EntitySet(Of AR_RecurringChargesDetails)
 	
 	Public Sub New()
-		MyBase.New
+		Me._AR_Customers = Nothing
+		' The callbacks keep each detail's back-reference in step with this set. A detail added
+		' here gets AR_RecurringChargesInfo set to this record, and a removed detail gets it set
+		' to Nothing.
+		Me._AR_RecurringChargesDetails = New EntitySet(Of AR_RecurringChargesDetails)(AddressOf Me.attach_AR_RecurringChargesDetails, AddressOf Me.detach_AR_RecurringChargesDetails)
 	End Sub
 	
 	''' <summary>
@@ -70,7 +74,15 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._Id
 		End Get
-		Set
+		Set(value As Long)
+			' Assigning the current value raises no events, so the record is not marked as
+			' changed.
+			If ((Me._Id = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+			End If
 		End Set
 	End Property
 	
@@ -82,7 +94,20 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._CustomerID
 		End Get
-		Set
+		Set(value As Nullable(Of Long))
+			' For nullable values, Equals treats two Nothing values as equal and treats Nothing as
+			' unequal to any value, including 0.
+			If (Me._CustomerID.Equals(value) = false) Then
+				' Once the customer reference has been loaded or assigned, the key cannot be set
+				' directly and this throws. Change the key through AR_Customers instead, which
+				' keeps the object and the key in agreement.
+				If Me._AR_Customers.HasLoadedOrAssignedValue Then
+					Throw New ForeignKeyReferenceAlreadyHasValueException()
+				End If
+				Me.SendPropertyChanging
+				Me._CustomerID = value
+				Me.SendPropertyChanged("CustomerID")
+			End If
 		End Set
 	End Property
 	
@@ -94,7 +119,14 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._PONumber
 		End Get
-		Set
+		Set(value As String)
+			' String.Equals compares ordinally and accepts Nothing. "abc" and "ABC" count as
+			' different, and so do Nothing and an empty string. Each case raises change events.
+			If (String.Equals(Me._PONumber, value) = false) Then
+				Me.SendPropertyChanging
+				Me._PONumber = value
+				Me.SendPropertyChanged("PONumber")
+			End If
 		End Set
 	End Property
 	
@@ -107,7 +139,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._TotalAmount
 		End Get
-		Set
+		Set(value As Nullable(Of Decimal))
+			If (Me._TotalAmount.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._TotalAmount = value
+				Me.SendPropertyChanged("TotalAmount")
+			End If
 		End Set
 	End Property
 	
@@ -116,7 +153,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipToID
 		End Get
-		Set
+		Set(value As Nullable(Of Long))
+			If (Me._ShipToID.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipToID = value
+				Me.SendPropertyChanged("ShipToID")
+			End If
 		End Set
 	End Property
 	
@@ -125,7 +167,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._TermsInfo
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._TermsInfo, value) = false) Then
+				Me.SendPropertyChanging
+				Me._TermsInfo = value
+				Me.SendPropertyChanged("TermsInfo")
+			End If
 		End Set
 	End Property
 	
@@ -134,7 +181,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._SalesTaxStatus
 		End Get
-		Set
+		Set(value As Nullable(Of Short))
+			If (Me._SalesTaxStatus.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._SalesTaxStatus = value
+				Me.SendPropertyChanged("SalesTaxStatus")
+			End If
 		End Set
 	End Property
 	
@@ -143,7 +195,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._TaxCodeID
 		End Get
-		Set
+		Set(value As Nullable(Of Long))
+			If (Me._TaxCodeID.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._TaxCodeID = value
+				Me.SendPropertyChanged("TaxCodeID")
+			End If
 		End Set
 	End Property
 	
@@ -156,7 +213,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._TaxRate
 		End Get
-		Set
+		Set(value As Nullable(Of Single))
+			If (Me._TaxRate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._TaxRate = value
+				Me.SendPropertyChanged("TaxRate")
+			End If
 		End Set
 	End Property
 	
@@ -165,7 +227,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._FreightAmount
 		End Get
-		Set
+		Set(value As Nullable(Of Decimal))
+			If (Me._FreightAmount.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._FreightAmount = value
+				Me.SendPropertyChanged("FreightAmount")
+			End If
 		End Set
 	End Property
 	
@@ -174,7 +241,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._TaxSalesAmount
 		End Get
-		Set
+		Set(value As Nullable(Of Decimal))
+			If (Me._TaxSalesAmount.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._TaxSalesAmount = value
+				Me.SendPropertyChanged("TaxSalesAmount")
+			End If
 		End Set
 	End Property
 	
@@ -187,7 +259,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._LastPostedDate
 		End Get
-		Set
+		Set(value As Nullable(Of DateTime))
+			If (Me._LastPostedDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._LastPostedDate = value
+				Me.SendPropertyChanged("LastPostedDate")
+			End If
 		End Set
 	End Property
 	
@@ -196,7 +273,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._RecurringDescription
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._RecurringDescription, value) = false) Then
+				Me.SendPropertyChanging
+				Me._RecurringDescription = value
+				Me.SendPropertyChanged("RecurringDescription")
+			End If
 		End Set
 	End Property
 	
@@ -205,7 +287,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShippedViaID
 		End Get
-		Set
+		Set(value As Nullable(Of Long))
+			If (Me._ShippedViaID.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShippedViaID = value
+				Me.SendPropertyChanged("ShippedViaID")
+			End If
 		End Set
 	End Property
 	
@@ -214,7 +301,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._SalesPersonID
 		End Get
-		Set
+		Set(value As Nullable(Of Long))
+			If (Me._SalesPersonID.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._SalesPersonID = value
+				Me.SendPropertyChanged("SalesPersonID")
+			End If
 		End Set
 	End Property
 	
@@ -223,7 +315,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._CreateDate
 		End Get
-		Set
+		Set(value As Nullable(Of DateTime))
+			If (Me._CreateDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._CreateDate = value
+				Me.SendPropertyChanged("CreateDate")
+			End If
 		End Set
 	End Property
 	
@@ -232,7 +329,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ChangedDate
 		End Get
-		Set
+		Set(value As Nullable(Of DateTime))
+			If (Me._ChangedDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._ChangedDate = value
+				Me.SendPropertyChanged("ChangedDate")
+			End If
 		End Set
 	End Property
 	
@@ -241,7 +343,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipperName
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._ShipperName, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipperName = value
+				Me.SendPropertyChanged("ShipperName")
+			End If
 		End Set
 	End Property
 	
@@ -250,7 +357,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipToName
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._ShipToName, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipToName = value
+				Me.SendPropertyChanged("ShipToName")
+			End If
 		End Set
 	End Property
 	
@@ -259,7 +371,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipToAddress1
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._ShipToAddress1, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipToAddress1 = value
+				Me.SendPropertyChanged("ShipToAddress1")
+			End If
 		End Set
 	End Property
 	
@@ -268,7 +385,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipToAddress2
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._ShipToAddress2, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipToAddress2 = value
+				Me.SendPropertyChanged("ShipToAddress2")
+			End If
 		End Set
 	End Property
 	
@@ -277,7 +399,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipToCity
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._ShipToCity, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipToCity = value
+				Me.SendPropertyChanged("ShipToCity")
+			End If
 		End Set
 	End Property
 	
@@ -289,7 +416,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipToState
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._ShipToState, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipToState = value
+				Me.SendPropertyChanged("ShipToState")
+			End If
 		End Set
 	End Property
 	
@@ -301,7 +433,12 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._ShipToZip
 		End Get
-		Set
+		Set(value As String)
+			If (String.Equals(Me._ShipToZip, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ShipToZip = value
+				Me.SendPropertyChanged("ShipToZip")
+			End If
 		End Set
 	End Property
 	
@@ -314,7 +451,34 @@ Partial Public Class AR_RecurringChargesInfo
 		Get
 			Return Me._AR_Customers.Entity
 		End Get
-		Set
+		Set(value As AR_Customers)
+			' The first order of steps below matters. The old link is cleared before this record
+			' is taken out of the old customer's collection. The new link is set before the record
+			' is added to the new customer's collection. If that collection calls back into this
+			' setter, it then sees the same value and does nothing more.
+			Dim previousValue As AR_Customers = Me._AR_Customers.Entity
+			If ((Object.Equals(previousValue, value)  _
+						= false)  _
+						OrElse (Me._AR_Customers.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._AR_Customers.Entity = Nothing
+					previousValue.AR_RecurringChargesInfo.Remove(Me)
+				End If
+				Me._AR_Customers.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.AR_RecurringChargesInfo.Add(Me)
+					' The field is written directly because the CustomerID setter would throw now
+					' that the reference has a value. Only "AR_Customers" is announced as changed;
+					' no separate notice is raised for "CustomerID".
+					Me._CustomerID = value.Id
+				Else
+					Me._CustomerID = Nothing
+				End If
+				Me.SendPropertyChanged("AR_Customers")
+			End If
 		End Set
 	End Property
 	
@@ -325,11 +489,12 @@ Partial Public Class AR_RecurringChargesInfo
 	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="InfoID", Storage:="_AR_RecurringChargesDetails", ThisKey:="Id", OtherKey:="RecurringChargesID", DeleteRule:="NO ACTION")>  _
 	Public Property AR_RecurringChargesDetails() As System.Data.Linq.EntitySet(Of AR_RecurringChargesDetails)
 		Get
-			' The collection itself is returned, so callers add and remove detail lines on
-			' this EntitySet rather than replacing it.
 			Return Me._AR_RecurringChargesDetails
 		End Get
-		Set
+		Set(value As EntitySet(Of AR_RecurringChargesDetails))
+			' The set's contents are replaced, but the instance is kept, so the attach and detach
+			' callbacks above still run for each detail.
+			Me._AR_RecurringChargesDetails.Assign(value)
 		End Set
 	End Property
 	
@@ -338,14 +503,20 @@ Partial Public Class AR_RecurringChargesInfo
 	Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
 	
 	Protected Overridable Sub SendPropertyChanging()
+		RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
 	End Sub
 	
 	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
+		RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
 	End Sub
 	
 	Private Sub attach_AR_RecurringChargesDetails(ByVal entity As AR_RecurringChargesDetails)
+		Me.SendPropertyChanging
+		entity.AR_RecurringChargesInfo = Me
 	End Sub
 	
 	Private Sub detach_AR_RecurringChargesDetails(ByVal entity As AR_RecurringChargesDetails)
+		Me.SendPropertyChanging
+		entity.AR_RecurringChargesInfo = Nothing
 	End Sub
 End Class

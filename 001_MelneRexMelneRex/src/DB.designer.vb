@@ -46,9 +46,11 @@ Public Class PR_TimeCardDetails
 		Set
 			If ((Me._Id = value)  _
 						= false) Then
+				Me.SendPropertyChanging
 				Me._Id = value
+				Me.SendPropertyChanged("Id")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -59,9 +61,14 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._PostID.Equals(value) = false) Then
+				If Me._PR_TimeCard.HasLoadedOrAssignedValue Then
+					Throw New Global.System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException
+				End If
+				Me.SendPropertyChanging
 				Me._PostID = value
+				Me.SendPropertyChanged("PostID")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -72,9 +79,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._DateTimeCard.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._DateTimeCard = value
+				Me.SendPropertyChanged("DateTimeCard")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -85,9 +94,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._DateTimeIn1.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._DateTimeIn1 = value
+				Me.SendPropertyChanged("DateTimeIn1")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -98,9 +109,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._DateTimeOut1.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._DateTimeOut1 = value
+				Me.SendPropertyChanged("DateTimeOut1")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -111,9 +124,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._DateTimeIn2.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._DateTimeIn2 = value
+				Me.SendPropertyChanged("DateTimeIn2")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -124,9 +139,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._DateTimeOut2.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._DateTimeOut2 = value
+				Me.SendPropertyChanged("DateTimeOut2")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -137,9 +154,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._TotalTime.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._TotalTime = value
+				Me.SendPropertyChanged("TotalTime")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -150,9 +169,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._BreakTime.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._BreakTime = value
+				Me.SendPropertyChanged("BreakTime")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -163,9 +184,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._RegHours.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._RegHours = value
+				Me.SendPropertyChanged("RegHours")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -176,9 +199,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._OTHours.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._OTHours = value
+				Me.SendPropertyChanged("OTHours")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -189,9 +214,11 @@ Public Class PR_TimeCardDetails
 		End Get
 		Set
 			If (Me._DTHours.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._DTHours = value
+				Me.SendPropertyChanged("DTHours")
 			End If
-			
+
 		End Set
 	End Property
 	
@@ -201,7 +228,26 @@ Public Class PR_TimeCardDetails
 			Return Me._PR_TimeCard.Entity
 		End Get
 		Set
-			Me._PR_TimeCard.Entity = value
+			Dim previousValue As PR_TimeCard = Me._PR_TimeCard.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._PR_TimeCard.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._PR_TimeCard.Entity = Nothing
+					previousValue.PR_TimeCardDetails.Remove(Me)
+				End If
+				Me._PR_TimeCard.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.PR_TimeCardDetails.Add(Me)
+					Me._PostID = value.Id
+				Else
+					Me._PostID = CType(Nothing, Global.System.Nullable(Of Long))
+				End If
+				Me.SendPropertyChanged("PR_TimeCard")
+			End If
+
 		End Set
 	End Property
 	
@@ -210,10 +256,19 @@ Public Class PR_TimeCardDetails
 	Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
 	
 	Protected Overridable Sub SendPropertyChanging()
+		If ((Me.PropertyChangingEvent Is Nothing)  _
+					= false) Then
+			RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+		End If
+
 	End Sub
 	
 	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
-		RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+		If ((Me.PropertyChangedEvent Is Nothing)  _
+					= false) Then
+			RaiseEvent PropertyChanged(Me, New Global.System.ComponentModel.PropertyChangedEventArgs(propertyName))
+		End If
+
 	End Sub
 End Class
 
@@ -255,6 +310,7 @@ Public Class PR_VacationAndSick
 	
 	Public Sub New()
 		MyBase.New
+		Me._PR_EmployeeInfo = New System.Data.Linq.EntityRef(Of PR_EmployeeInfo)()
 	End Sub
 	
 	<Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true)>  _
@@ -263,11 +319,11 @@ Public Class PR_VacationAndSick
 			Return Me._Id
 		End Get
 		Set
-			If ((Me._Id = value)  _
-						= false) Then
+			If (Me._Id <> value) Then
+				Me.SendPropertyChanging
 				Me._Id = value
+				Me.SendPropertyChanged("Id")
 			End If
-			
 		End Set
 	End Property
 	
@@ -278,9 +334,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._VacationTime.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._VacationTime = value
+				Me.SendPropertyChanged("VacationTime")
 			End If
-			
 		End Set
 	End Property
 	
@@ -291,9 +348,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._SelectedYear.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._SelectedYear = value
+				Me.SendPropertyChanged("SelectedYear")
 			End If
-			
 		End Set
 	End Property
 	
@@ -304,9 +362,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._AllowedAccrue.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._AllowedAccrue = value
+				Me.SendPropertyChanged("AllowedAccrue")
 			End If
-			
 		End Set
 	End Property
 	
@@ -317,9 +376,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._Value1.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._Value1 = value
+				Me.SendPropertyChanged("Value1")
 			End If
-			
 		End Set
 	End Property
 	
@@ -330,9 +390,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._Value2.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._Value2 = value
+				Me.SendPropertyChanged("Value2")
 			End If
-			
 		End Set
 	End Property
 	
@@ -343,9 +404,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._Value3.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._Value3 = value
+				Me.SendPropertyChanged("Value3")
 			End If
-			
 		End Set
 	End Property
 	
@@ -356,9 +418,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._Value4.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._Value4 = value
+				Me.SendPropertyChanged("Value4")
 			End If
-			
 		End Set
 	End Property
 	
@@ -369,9 +432,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._Value5.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._Value5 = value
+				Me.SendPropertyChanged("Value5")
 			End If
-			
 		End Set
 	End Property
 	
@@ -382,9 +446,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._Value6.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._Value6 = value
+				Me.SendPropertyChanged("Value6")
 			End If
-			
 		End Set
 	End Property
 	
@@ -395,9 +460,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._Value7.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._Value7 = value
+				Me.SendPropertyChanged("Value7")
 			End If
-			
 		End Set
 	End Property
 	
@@ -408,9 +474,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._CreateDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._CreateDate = value
+				Me.SendPropertyChanged("CreateDate")
 			End If
-			
 		End Set
 	End Property
 	
@@ -421,9 +488,10 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._ChangedDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._ChangedDate = value
+				Me.SendPropertyChanged("ChangedDate")
 			End If
-			
 		End Set
 	End Property
 	
@@ -434,9 +502,13 @@ Public Class PR_VacationAndSick
 		End Get
 		Set
 			If (Me._EmpID.Equals(value) = false) Then
+				If (Me._PR_EmployeeInfo.HasLoadedOrAssignedValue OrElse Me._PR_EmployeeInfo.HasLoadedOrAssignedValue) Then
+					Throw New Global.System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException
+				End If
+				Me.SendPropertyChanging
 				Me._EmpID = value
+				Me.SendPropertyChanged("EmpID")
 			End If
-			
 		End Set
 	End Property
 	
@@ -446,7 +518,29 @@ Public Class PR_VacationAndSick
 			Return Me._PR_EmployeeInfo.Entity
 		End Get
 		Set
-			Me._PR_EmployeeInfo.Entity = value
+			Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._PR_EmployeeInfo.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing) = false) Then
+					Me._PR_EmployeeInfo.Entity = Nothing
+					previousValue.PR_VacationAndSick.Remove(Me)
+				End If
+				Me._PR_EmployeeInfo.Entity = value
+				If ((value Is Nothing) = false) Then
+					value.PR_VacationAndSick.Add(Me)
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+				Else
+					Me._EmpID = CType(Nothing,Long?)
+					Me._EmpID = CType(Nothing,Long?)
+					Me._EmpID = CType(Nothing,Long?)
+					Me._EmpID = CType(Nothing,Long?)
+				End If
+				Me.SendPropertyChanged("PR_EmployeeInfo")
+			End If
 		End Set
 	End Property
 	
@@ -455,9 +549,14 @@ Public Class PR_VacationAndSick
 	Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
 	
 	Protected Overridable Sub SendPropertyChanging()
+		If ((Me.PropertyChangingEvent Is Nothing) = false) Then
+			RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+		End If
 	End Sub
 	
 	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
-		RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+		If ((Me.PropertyChangedEvent Is Nothing) = false) Then
+			RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+		End If
 	End Sub
 End Class

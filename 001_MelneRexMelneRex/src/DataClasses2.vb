@@ -43,18 +43,22 @@ Public Class Main_PostToGL
     ''' </summary>
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True)> _
 Public Property Id() As Long
-        Get
-            Return Me._Id
-        End Get
-        Set(ByVal value As Long)
-            ' The field is only written when the value differs; assigning the same Id is a
-            ' no-op.
-            If ((Me._Id = value) _
-                        = False) Then
-                Me._Id = value
-            End If
-        End Set
-    End Property
+    Get
+        Return Me._Id
+    End Get
+    Set
+        ' Assigning the current value raises nothing, so a no-op set does not mark the row as
+        ' modified.
+        If ((Me._Id = value)  _
+                    = false) Then
+            ' Changing must be raised before the field is written so the tracker copies the
+            ' old values. Raising it after the write would save no update.
+            Me.SendPropertyChanging
+            Me._Id = value
+            Me.SendPropertyChanged("Id")
+        End If
+    End Set
+End Property
 
     ''' <summary>
     ''' A SQL DateTime column starts at 1753-01-01, so Date.MinValue or any earlier date fails
@@ -65,13 +69,13 @@ Public Property Id() As Long
         Get
             Return Me._EntryDate
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Date))
-            ' Nullable.Equals is used instead of "=" because "=" on two nullable dates yields
-            ' Nothing when either side is Nothing, which the If treats as false, so a value
-            ' could never be set from or to Nothing. With Equals, Nothing equals Nothing and
-            ' Nothing differs from any date.
-            If (Me._EntryDate.Equals(value) = False) Then
+        Set
+            ' Nullable Equals treats Nothing as equal to Nothing, so clearing an already empty
+            ' date raises no events.
+            If (Me._EntryDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._EntryDate = value
+                Me.SendPropertyChanged("EntryDate")
             End If
         End Set
     End Property
@@ -81,9 +85,11 @@ Public Property Id() As Long
         Get
             Return Me._StartDate
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Date))
-            If (Me._StartDate.Equals(value) = False) Then
+        Set
+            If (Me._StartDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._StartDate = value
+                Me.SendPropertyChanged("StartDate")
             End If
         End Set
     End Property
@@ -93,9 +99,11 @@ Public Property Id() As Long
         Get
             Return Me._EndDate
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Date))
-            If (Me._EndDate.Equals(value) = False) Then
+        Set
+            If (Me._EndDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._EndDate = value
+                Me.SendPropertyChanged("EndDate")
             End If
         End Set
     End Property
@@ -108,9 +116,11 @@ Public Property Id() As Long
         Get
             Return Me._ARTypePost
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Short))
-            If (Me._ARTypePost.Equals(value) = False) Then
+        Set
+            If (Me._ARTypePost.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._ARTypePost = value
+                Me.SendPropertyChanged("ARTypePost")
             End If
         End Set
     End Property
@@ -123,9 +133,11 @@ Public Property Id() As Long
         Get
             Return Me._UserID
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Short))
-            If (Me._UserID.Equals(value) = False) Then
+        Set
+            If (Me._UserID.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._UserID = value
+                Me.SendPropertyChanged("UserID")
             End If
         End Set
     End Property
@@ -139,9 +151,11 @@ Public Property Id() As Long
         Get
             Return Me._UnPostGL
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Boolean))
-            If (Me._UnPostGL.Equals(value) = False) Then
+        Set
+            If (Me._UnPostGL.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._UnPostGL = value
+                Me.SendPropertyChanged("UnPostGL")
             End If
         End Set
     End Property
@@ -151,9 +165,11 @@ Public Property Id() As Long
         Get
             Return Me._ARPostSeparate
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Boolean))
-            If (Me._ARPostSeparate.Equals(value) = False) Then
+        Set
+            If (Me._ARPostSeparate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._ARPostSeparate = value
+                Me.SendPropertyChanged("ARPostSeparate")
             End If
         End Set
     End Property
@@ -163,9 +179,11 @@ Public Property Id() As Long
         Get
             Return Me._LedgerTypeEntries
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Short))
-            If (Me._LedgerTypeEntries.Equals(value) = False) Then
+        Set
+            If (Me._LedgerTypeEntries.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._LedgerTypeEntries = value
+                Me.SendPropertyChanged("LedgerTypeEntries")
             End If
         End Set
     End Property
@@ -175,9 +193,11 @@ Public Property Id() As Long
         Get
             Return Me._PostByDepartments
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Boolean))
-            If (Me._PostByDepartments.Equals(value) = False) Then
+        Set
+            If (Me._PostByDepartments.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._PostByDepartments = value
+                Me.SendPropertyChanged("PostByDepartments")
             End If
         End Set
     End Property
@@ -187,9 +207,11 @@ Public Property Id() As Long
         Get
             Return Me._CreateDate
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Date))
-            If (Me._CreateDate.Equals(value) = False) Then
+        Set
+            If (Me._CreateDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._CreateDate = value
+                Me.SendPropertyChanged("CreateDate")
             End If
         End Set
     End Property
@@ -199,9 +221,11 @@ Public Property Id() As Long
         Get
             Return Me._ChangedDate
         End Get
-        Set(ByVal value As Global.System.Nullable(Of Date))
-            If (Me._ChangedDate.Equals(value) = False) Then
+        Set
+            If (Me._ChangedDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
                 Me._ChangedDate = value
+                Me.SendPropertyChanged("ChangedDate")
             End If
         End Set
     End Property
@@ -211,10 +235,11 @@ Public Property Id() As Long
     Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
 
     Protected Overridable Sub SendPropertyChanging()
-
+        RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
     End Sub
 
     Protected Overridable Sub SendPropertyChanged(ByVal propertyName As [String])
+        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
     End Sub
 
 End Class
@@ -244,18 +269,19 @@ Public Class Main_Signature
     ''' </summary>
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Description", DbType:="NVarChar(50)")> _
 Public Property Description() As String
-        Get
-            Return Me._Description
-        End Get
-        Set(ByVal value As String)
-            ' The shared String.Equals accepts Nothing on either side and compares ordinally.
-            ' A change of letter case therefore counts as a new value, while Nothing and
-            ' Nothing count as equal.
-            If (String.Equals(Me._Description, value) = False) Then
-                Me._Description = value
-            End If
-        End Set
-    End Property
+    Get
+        Return Me._Description
+    End Get
+    Set
+        ' The shared String.Equals accepts Nothing on either side and is case-sensitive, so
+        ' changing "abc" to "ABC" counts as a change. The column holds at most 50 characters.
+        If (String.Equals(Me._Description, value) = false) Then
+            Me.SendPropertyChanging
+            Me._Description = value
+            Me.SendPropertyChanged("Description")
+        End If
+    End Set
+End Property
 
     ''' <summary>
     ''' Image columns cannot be compared in a SQL WHERE clause, so UpdateCheck.Never keeps this
@@ -264,41 +290,47 @@ Public Property Description() As String
     ''' </summary>
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SignatureImage", DbType:="Image", CanBeNull:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
 Public Property SignatureImage() As Global.System.Data.Linq.Binary
-        Get
-            Return Me._SignatureImage
-        End Get
-        Set(ByVal value As Global.System.Data.Linq.Binary)
-            ' Object.Equals tolerates Nothing on either side, and Binary compares its bytes,
-            ' so assigning a new Binary with the same content leaves the field unchanged.
-            If (Object.Equals(Me._SignatureImage, value) = False) Then
-                Me._SignatureImage = value
-            End If
-        End Set
-    End Property
+    Get
+        Return Me._SignatureImage
+    End Get
+    Set
+        ' Binary compares by content, so assigning a new Binary with the same bytes raises no
+        ' events and leaves the entity unchanged.
+        If (Object.Equals(Me._SignatureImage, value) = false) Then
+            Me.SendPropertyChanging
+            Me._SignatureImage = value
+            Me.SendPropertyChanged("SignatureImage")
+        End If
+    End Set
+End Property
 
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CreateDate", DbType:="DateTime")> _
 Public Property CreateDate() As Global.System.Nullable(Of Date)
-        Get
-            Return Me._CreateDate
-        End Get
-        Set(ByVal value As Global.System.Nullable(Of Date))
-            If (Me._CreateDate.Equals(value) = False) Then
-                Me._CreateDate = value
-            End If
-        End Set
-    End Property
+    Get
+        Return Me._CreateDate
+    End Get
+    Set
+        If (Me._CreateDate.Equals(value) = false) Then
+            Me.SendPropertyChanging
+            Me._CreateDate = value
+            Me.SendPropertyChanged("CreateDate")
+        End If
+    End Set
+End Property
 
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ChangedDate", DbType:="DateTime")> _
 Public Property ChangedDate() As Global.System.Nullable(Of Date)
-        Get
-            Return Me._ChangedDate
-        End Get
-        Set(ByVal value As Global.System.Nullable(Of Date))
-            If (Me._ChangedDate.Equals(value) = False) Then
-                Me._ChangedDate = value
-            End If
-        End Set
-    End Property
+    Get
+        Return Me._ChangedDate
+    End Get
+    Set
+        If (Me._ChangedDate.Equals(value) = false) Then
+            Me.SendPropertyChanging
+            Me._ChangedDate = value
+            Me.SendPropertyChanged("ChangedDate")
+        End If
+    End Set
+End Property
 
     ''' <summary>
     ''' This has the same identity mapping as Main_PostToGL.Id: it is 0 until the insert is
@@ -306,26 +338,29 @@ Public Property ChangedDate() As Global.System.Nullable(Of Date)
     ''' </summary>
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="BigInt NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True)> _
 Public Property Id() As Long
-        Get
-            Return Me._Id
-        End Get
-        Set(ByVal value As Long)
-            If ((Me._Id = value) _
-                        = False) Then
-                Me._Id = value
-            End If
-        End Set
-    End Property
+    Get
+        Return Me._Id
+    End Get
+    Set
+        If ((Me._Id = value)  _
+                    = false) Then
+            Me.SendPropertyChanging
+            Me._Id = value
+            Me.SendPropertyChanged("Id")
+        End If
+    End Set
+End Property
 
     Public Event PropertyChanging As System.ComponentModel.PropertyChangingEventHandler Implements System.ComponentModel.INotifyPropertyChanging.PropertyChanging
 
     Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
 
     Protected Overridable Sub SendPropertyChanging()
-
+        RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
     End Sub
 
     Protected Overridable Sub SendPropertyChanged(ByVal propertyName As [String])
+        RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
     End Sub
 
 End Class

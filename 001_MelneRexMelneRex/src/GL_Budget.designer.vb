@@ -38,7 +38,12 @@ Partial Public Class GL_Budget
 			Return Me._Id
 		End Get
 		Set
-			Me._Id = value
+			If ((Me._Id = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+			End If
 		End Set
 	End Property
 	
@@ -48,7 +53,11 @@ Partial Public Class GL_Budget
 			Return Me._IdChartOfAccounts
 		End Get
 		Set
-			Me._IdChartOfAccounts = value
+			If (Me._IdChartOfAccounts.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._IdChartOfAccounts = value
+				Me.SendPropertyChanged("IdChartOfAccounts")
+			End If
 		End Set
 	End Property
 	
@@ -58,7 +67,11 @@ Partial Public Class GL_Budget
 			Return Me._IdDepartment
 		End Get
 		Set
-			Me._IdDepartment = value
+			If (Me._IdDepartment.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._IdDepartment = value
+				Me.SendPropertyChanged("IdDepartment")
+			End If
 		End Set
 	End Property
 	
@@ -68,7 +81,11 @@ Partial Public Class GL_Budget
 			Return Me._MonthlyAmount
 		End Get
 		Set
-			Me._MonthlyAmount = value
+			If (Me._MonthlyAmount.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._MonthlyAmount = value
+				Me.SendPropertyChanged("MonthlyAmount")
+			End If
 		End Set
 	End Property
 	
@@ -78,7 +95,11 @@ Partial Public Class GL_Budget
 			Return Me._YearlyAmount
 		End Get
 		Set
-			Me._YearlyAmount = value
+			If (Me._YearlyAmount.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._YearlyAmount = value
+				Me.SendPropertyChanged("YearlyAmount")
+			End If
 		End Set
 	End Property
 	
@@ -88,7 +109,11 @@ Partial Public Class GL_Budget
 			Return Me._Year
 		End Get
 		Set
-			Me._Year = value
+			If (Me._Year.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._Year = value
+				Me.SendPropertyChanged("Year")
+			End If
 		End Set
 	End Property
 	
@@ -98,7 +123,11 @@ Partial Public Class GL_Budget
 			Return Me._Month
 		End Get
 		Set
-			Me._Month = value
+			If (Me._Month.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._Month = value
+				Me.SendPropertyChanged("Month")
+			End If
 		End Set
 	End Property
 	

@@ -148,26 +148,25 @@ Public Class GL_RecurringEntriesDetails
         Get
             Return Me._GL_RecurringEntries.Entity
         End Get
-        Set
+        Set(ByVal value As GL_RecurringEntries)
             Dim previousValue As GL_RecurringEntries = Me._GL_RecurringEntries.Entity
-            ' Reassigning the same parent, or Nothing over Nothing, does nothing.
-            If ((previousValue Is value)  _
-                        = false) Then
-                ' The reference is cleared before the old parent's collection is touched. If
-                ' Remove leads back into this setter with Nothing, that call finds Nothing already
-                ' stored and returns at once.
-                Me._GL_RecurringEntries.Entity = Nothing
-                If ((previousValue Is Nothing)  _
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._GL_RecurringEntries.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If ((previousValue Is Nothing) _
                             = false) Then
+                    Me._GL_RecurringEntries.Entity = Nothing
                     previousValue.GL_RecurringEntriesDetails.Remove(Me)
                 End If
                 Me._GL_RecurringEntries.Entity = value
-                If ((value Is Nothing)  _
+                If ((value Is Nothing) _
                             = false) Then
-                    ' Add runs after the new reference is stored, so a re-entrant set with the
-                    ' same parent meets previousValue Is value and stops.
                     value.GL_RecurringEntriesDetails.Add(Me)
+                    Me._IdRecurringEntries = value.Id
+                Else
+                    Me._IdRecurringEntries = Nothing
                 End If
+                Me.SendPropertyChanged("GL_RecurringEntries")
             End If
         End Set
     End Property

@@ -52,6 +52,16 @@ Public Class GL_ReservedAccountsPR
             Return Me._DepartmentID
         End Get
         Set
+            ' Shared String.Equals treats two Nothing values as equal and does not throw when
+            ' either side is Nothing. Assigning the current value raises no events.
+            If (String.Equals(Me._DepartmentID, value) = false) Then
+                ' Changing must fire before the field is written. The DataContext copies the
+                ' original values when it sees this event, and it compares against that copy to
+                ' build the UPDATE.
+                Me.SendPropertyChanging
+                Me._DepartmentID = value
+                Me.SendPropertyChanged("DepartmentID")
+            End If
         End Set
     End Property
     
@@ -61,6 +71,14 @@ Public Class GL_ReservedAccountsPR
             Return Me._CashInBank
         End Get
         Set
+            ' Nullable Equals counts Nothing = Nothing as equal and Nothing against 0 as
+            ' different. Double.Equals also counts NaN as equal to NaN, so assigning NaN twice
+            ' raises only one pair of events.
+            If (Me._CashInBank.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._CashInBank = value
+                Me.SendPropertyChanged("CashInBank")
+            End If
         End Set
     End Property
     
@@ -70,6 +88,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._FedWHPayable
         End Get
         Set
+            If (Me._FedWHPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._FedWHPayable = value
+                Me.SendPropertyChanged("FedWHPayable")
+            End If
         End Set
     End Property
     
@@ -79,6 +102,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._FICAPayable
         End Get
         Set
+            If (Me._FICAPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._FICAPayable = value
+                Me.SendPropertyChanged("FICAPayable")
+            End If
         End Set
     End Property
     
@@ -88,6 +116,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._FUTAPayable
         End Get
         Set
+            If (Me._FUTAPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._FUTAPayable = value
+                Me.SendPropertyChanged("FUTAPayable")
+            End If
         End Set
     End Property
     
@@ -97,6 +130,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._StateWHPayable
         End Get
         Set
+            If (Me._StateWHPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._StateWHPayable = value
+                Me.SendPropertyChanged("StateWHPayable")
+            End If
         End Set
     End Property
     
@@ -106,6 +144,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._StateOtherPayable
         End Get
         Set
+            If (Me._StateOtherPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._StateOtherPayable = value
+                Me.SendPropertyChanged("StateOtherPayable")
+            End If
         End Set
     End Property
     
@@ -115,6 +158,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._SUIPayable
         End Get
         Set
+            If (Me._SUIPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._SUIPayable = value
+                Me.SendPropertyChanged("SUIPayable")
+            End If
         End Set
     End Property
     
@@ -124,6 +172,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._WorkersCompPayable
         End Get
         Set
+            If (Me._WorkersCompPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._WorkersCompPayable = value
+                Me.SendPropertyChanged("WorkersCompPayable")
+            End If
         End Set
     End Property
     
@@ -133,6 +186,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._LocalPayable
         End Get
         Set
+            If (Me._LocalPayable.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._LocalPayable = value
+                Me.SendPropertyChanged("LocalPayable")
+            End If
         End Set
     End Property
     
@@ -142,6 +200,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._PayrollExpense
         End Get
         Set
+            If (Me._PayrollExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._PayrollExpense = value
+                Me.SendPropertyChanged("PayrollExpense")
+            End If
         End Set
     End Property
     
@@ -151,6 +214,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._FICAExpense
         End Get
         Set
+            If (Me._FICAExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._FICAExpense = value
+                Me.SendPropertyChanged("FICAExpense")
+            End If
         End Set
     End Property
     
@@ -160,6 +228,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._FUTAExpense
         End Get
         Set
+            If (Me._FUTAExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._FUTAExpense = value
+                Me.SendPropertyChanged("FUTAExpense")
+            End If
         End Set
     End Property
     
@@ -169,6 +242,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._SUIExpense
         End Get
         Set
+            If (Me._SUIExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._SUIExpense = value
+                Me.SendPropertyChanged("SUIExpense")
+            End If
         End Set
     End Property
     
@@ -178,6 +256,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._WorkersCompExpense
         End Get
         Set
+            If (Me._WorkersCompExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._WorkersCompExpense = value
+                Me.SendPropertyChanged("WorkersCompExpense")
+            End If
         End Set
     End Property
     
@@ -187,6 +270,11 @@ Public Class GL_ReservedAccountsPR
             Return Me.__401KExpense
         End Get
         Set
+            If (Me.__401KExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me.__401KExpense = value
+                Me.SendPropertyChanged("401KExpense")
+            End If
         End Set
     End Property
     
@@ -196,6 +284,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._StateOtherExpense
         End Get
         Set
+            If (Me._StateOtherExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._StateOtherExpense = value
+                Me.SendPropertyChanged("StateOtherExpense")
+            End If
         End Set
     End Property
     
@@ -205,6 +298,11 @@ Public Class GL_ReservedAccountsPR
             Return Me._LocalExpense
         End Get
         Set
+            If (Me._LocalExpense.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._LocalExpense = value
+                Me.SendPropertyChanged("LocalExpense")
+            End If
         End Set
     End Property
     
@@ -214,6 +312,14 @@ Public Class GL_ReservedAccountsPR
             Return Me._Id
         End Get
         Set
+            ' Long has no Nothing state, so a plain equality check decides whether anything
+            ' changed.
+            If ((Me._Id = value)  _
+                        = false) Then
+                Me.SendPropertyChanging
+                Me._Id = value
+                Me.SendPropertyChanged("Id")
+            End If
         End Set
     End Property
     
@@ -222,8 +328,18 @@ Public Class GL_ReservedAccountsPR
     Public Event PropertyChanged As Global.System.ComponentModel.PropertyChangedEventHandler Implements Global.System.ComponentModel.INotifyPropertyChanged.PropertyChanged
     
     Protected Overridable Sub SendPropertyChanging()
+        ' PropertyChangingEvent is the hidden delegate field Visual Basic creates for the event.
+        ' It is Nothing while no handler is attached, and then no event arguments are built.
+        If (Not (Me.PropertyChangingEvent) Is Nothing) Then
+            RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+        End If
     End Sub
     
     Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
+        ' A fresh PropertyChangedEventArgs carries the name given by the setter. Bound controls
+        ' refresh only the member whose name matches.
+        If (Not (Me.PropertyChangedEvent) Is Nothing) Then
+            RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+        End If
     End Sub
 End Class

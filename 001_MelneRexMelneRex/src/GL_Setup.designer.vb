@@ -107,8 +107,18 @@ Public Class GL_Setup
 			Return Me._PreparedBy
 		End Get
 		Set
+			' The shared String.Equals accepts Nothing on either side and compares ordinally and
+			' case-sensitively. Changing "abc" to "ABC" therefore raises both events and marks the
+			' row dirty, and so does changing Nothing to "", because Nothing and "" are different
+			' values.
 			If (String.Equals(Me._PreparedBy, value) = false) Then
+				' PropertyChanging must be raised before the field is overwritten. LINQ to SQL
+				' copies the original values when it sees this event, so raising it after the
+				' assignment would record the new value as the original and the update could be
+				' lost.
+				Me.SendPropertyChanging
 				Me._PreparedBy = value
+				Me.SendPropertyChanged("PreparedBy")
 			End If
 		End Set
 	End Property
@@ -120,7 +130,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._ClosingStatement, value) = false) Then
+				Me.SendPropertyChanging
 				Me._ClosingStatement = value
+				Me.SendPropertyChanged("ClosingStatement")
 			End If
 		End Set
 	End Property
@@ -132,7 +144,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._BusinessYearEnd, value) = false) Then
+				Me.SendPropertyChanging
 				Me._BusinessYearEnd = value
+				Me.SendPropertyChanged("BusinessYearEnd")
 			End If
 		End Set
 	End Property
@@ -143,8 +157,13 @@ Public Class GL_Setup
 			Return Me._PageBreakAfterGrossProfitPL
 		End Get
 		Set
+			' Nullable(Of Boolean).Equals treats Nothing as equal only to Nothing and never throws
+			' on it. Stored Nothing set to False counts as a change and fires both events, while
+			' stored True set to True does nothing.
 			If (Me._PageBreakAfterGrossProfitPL.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._PageBreakAfterGrossProfitPL = value
+				Me.SendPropertyChanged("PageBreakAfterGrossProfitPL")
 			End If
 		End Set
 	End Property
@@ -156,7 +175,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._PageBreakAfterOperIncomePL.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._PageBreakAfterOperIncomePL = value
+				Me.SendPropertyChanged("PageBreakAfterOperIncomePL")
 			End If
 		End Set
 	End Property
@@ -168,7 +189,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._PageBreakAfterTotalAssetsBS.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._PageBreakAfterTotalAssetsBS = value
+				Me.SendPropertyChanged("PageBreakAfterTotalAssetsBS")
 			End If
 		End Set
 	End Property
@@ -180,7 +203,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._PageBreakAfterAccounts, value) = false) Then
+				Me.SendPropertyChanging
 				Me._PageBreakAfterAccounts = value
+				Me.SendPropertyChanged("PageBreakAfterAccounts")
 			End If
 		End Set
 	End Property
@@ -192,7 +217,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._PageBreakAfterAccountsSS, value) = false) Then
+				Me.SendPropertyChanging
 				Me._PageBreakAfterAccountsSS = value
+				Me.SendPropertyChanged("PageBreakAfterAccountsSS")
 			End If
 		End Set
 	End Property
@@ -204,7 +231,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._PrintInventoryPL.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._PrintInventoryPL = value
+				Me.SendPropertyChanged("PrintInventoryPL")
 			End If
 		End Set
 	End Property
@@ -216,7 +245,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._YearlyBudgets.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._YearlyBudgets = value
+				Me.SendPropertyChanged("YearlyBudgets")
 			End If
 		End Set
 	End Property
@@ -228,7 +259,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._UseAnnualBudget.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._UseAnnualBudget = value
+				Me.SendPropertyChanged("UseAnnualBudget")
 			End If
 		End Set
 	End Property
@@ -240,7 +273,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._NumericSortVendors.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._NumericSortVendors = value
+				Me.SendPropertyChanged("NumericSortVendors")
 			End If
 		End Set
 	End Property
@@ -252,7 +287,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._AutoNumberVendors.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._AutoNumberVendors = value
+				Me.SendPropertyChanged("AutoNumberVendors")
 			End If
 		End Set
 	End Property
@@ -264,7 +301,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._ExtraDescriptionOnJournals.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._ExtraDescriptionOnJournals = value
+				Me.SendPropertyChanged("ExtraDescriptionOnJournals")
 			End If
 		End Set
 	End Property
@@ -276,7 +315,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._UseGrossPercentage.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._UseGrossPercentage = value
+				Me.SendPropertyChanged("UseGrossPercentage")
 			End If
 		End Set
 	End Property
@@ -288,7 +329,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._ExtraDescriptionOnGL.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._ExtraDescriptionOnGL = value
+				Me.SendPropertyChanged("ExtraDescriptionOnGL")
 			End If
 		End Set
 	End Property
@@ -300,7 +343,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._UseSpecialSymbols.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._UseSpecialSymbols = value
+				Me.SendPropertyChanged("UseSpecialSymbols")
 			End If
 		End Set
 	End Property
@@ -312,7 +357,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._SeparateDepositAmounts.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._SeparateDepositAmounts = value
+				Me.SendPropertyChanged("SeparateDepositAmounts")
 			End If
 		End Set
 	End Property
@@ -324,7 +371,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._CreditFirstByDefault.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._CreditFirstByDefault = value
+				Me.SendPropertyChanged("CreditFirstByDefault")
 			End If
 		End Set
 	End Property
@@ -336,7 +385,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._EFTPSPinNumber, value) = false) Then
+				Me.SendPropertyChanging
 				Me._EFTPSPinNumber = value
+				Me.SendPropertyChanged("EFTPSPinNumber")
 			End If
 		End Set
 	End Property
@@ -348,7 +399,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._SuppressDeptCodesOnGL.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._SuppressDeptCodesOnGL = value
+				Me.SendPropertyChanged("SuppressDeptCodesOnGL")
 			End If
 		End Set
 	End Property
@@ -360,7 +413,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._StartInventoryAcct_CR, value) = false) Then
+				Me.SendPropertyChanging
 				Me._StartInventoryAcct_CR = value
+				Me.SendPropertyChanged("StartInventoryAcct_CR")
 			End If
 		End Set
 	End Property
@@ -372,7 +427,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._EndInventoryAcct_CR, value) = false) Then
+				Me.SendPropertyChanging
 				Me._EndInventoryAcct_CR = value
+				Me.SendPropertyChanged("EndInventoryAcct_CR")
 			End If
 		End Set
 	End Property
@@ -384,7 +441,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._StartSalesAcct_CR, value) = false) Then
+				Me.SendPropertyChanging
 				Me._StartSalesAcct_CR = value
+				Me.SendPropertyChanged("StartSalesAcct_CR")
 			End If
 		End Set
 	End Property
@@ -396,7 +455,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._EndSalesAcct_CR, value) = false) Then
+				Me.SendPropertyChanging
 				Me._EndSalesAcct_CR = value
+				Me.SendPropertyChanged("EndSalesAcct_CR")
 			End If
 		End Set
 	End Property
@@ -408,7 +469,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._StartCostAcct_CR, value) = false) Then
+				Me.SendPropertyChanging
 				Me._StartCostAcct_CR = value
+				Me.SendPropertyChanged("StartCostAcct_CR")
 			End If
 		End Set
 	End Property
@@ -420,7 +483,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._EndCostAcct_CR, value) = false) Then
+				Me.SendPropertyChanging
 				Me._EndCostAcct_CR = value
+				Me.SendPropertyChanged("EndCostAcct_CR")
 			End If
 		End Set
 	End Property
@@ -432,7 +497,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._Open3, value) = false) Then
+				Me.SendPropertyChanging
 				Me._Open3 = value
+				Me.SendPropertyChanged("Open3")
 			End If
 		End Set
 	End Property
@@ -444,7 +511,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._Open4, value) = false) Then
+				Me.SendPropertyChanging
 				Me._Open4 = value
+				Me.SendPropertyChanged("Open4")
 			End If
 		End Set
 	End Property
@@ -456,7 +525,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._Open5, value) = false) Then
+				Me.SendPropertyChanging
 				Me._Open5 = value
+				Me.SendPropertyChanged("Open5")
 			End If
 		End Set
 	End Property
@@ -468,7 +539,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._PLSGrossProfit, value) = false) Then
+				Me.SendPropertyChanging
 				Me._PLSGrossProfit = value
+				Me.SendPropertyChanged("PLSGrossProfit")
 			End If
 		End Set
 	End Property
@@ -480,7 +553,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._PLSNetOperIncome, value) = false) Then
+				Me.SendPropertyChanging
 				Me._PLSNetOperIncome = value
+				Me.SendPropertyChanged("PLSNetOperIncome")
 			End If
 		End Set
 	End Property
@@ -492,7 +567,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._PLSNetIncomeOrLoss, value) = false) Then
+				Me.SendPropertyChanging
 				Me._PLSNetIncomeOrLoss = value
+				Me.SendPropertyChanged("PLSNetIncomeOrLoss")
 			End If
 		End Set
 	End Property
@@ -504,7 +581,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._BSNetProfitOrLoss, value) = false) Then
+				Me.SendPropertyChanging
 				Me._BSNetProfitOrLoss = value
+				Me.SendPropertyChanged("BSNetProfitOrLoss")
 			End If
 		End Set
 	End Property
@@ -516,7 +595,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._CheckUnpostedItems.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._CheckUnpostedItems = value
+				Me.SendPropertyChanged("CheckUnpostedItems")
 			End If
 		End Set
 	End Property
@@ -528,7 +609,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._ReportHeader1, value) = false) Then
+				Me.SendPropertyChanging
 				Me._ReportHeader1 = value
+				Me.SendPropertyChanged("ReportHeader1")
 			End If
 		End Set
 	End Property
@@ -540,7 +623,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._ReportHeader2, value) = false) Then
+				Me.SendPropertyChanging
 				Me._ReportHeader2 = value
+				Me.SendPropertyChanged("ReportHeader2")
 			End If
 		End Set
 	End Property
@@ -552,7 +637,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._ReportHeader3, value) = false) Then
+				Me.SendPropertyChanging
 				Me._ReportHeader3 = value
+				Me.SendPropertyChanged("ReportHeader3")
 			End If
 		End Set
 	End Property
@@ -564,7 +651,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._ReportHeader4, value) = false) Then
+				Me.SendPropertyChanging
 				Me._ReportHeader4 = value
+				Me.SendPropertyChanged("ReportHeader4")
 			End If
 		End Set
 	End Property
@@ -575,9 +664,13 @@ Public Class GL_Setup
 			Return Me._Id
 		End Get
 		Set
+			' Long values cannot be Nothing, so a plain equality test is enough. Assigning the
+			' current value again raises no events.
 			If ((Me._Id = value)  _
 						= false) Then
+				Me.SendPropertyChanging
 				Me._Id = value
+				Me.SendPropertyChanged("Id")
 			End If
 		End Set
 	End Property
@@ -589,7 +682,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._RetainedDisplayedPeriod.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._RetainedDisplayedPeriod = value
+				Me.SendPropertyChanged("RetainedDisplayedPeriod")
 			End If
 		End Set
 	End Property
@@ -601,7 +696,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._TruncateCentsOnBalanceSheet.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._TruncateCentsOnBalanceSheet = value
+				Me.SendPropertyChanged("TruncateCentsOnBalanceSheet")
 			End If
 		End Set
 	End Property
@@ -613,7 +710,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._PreviewChecksOnTheScreen.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._PreviewChecksOnTheScreen = value
+				Me.SendPropertyChanged("PreviewChecksOnTheScreen")
 			End If
 		End Set
 	End Property
@@ -625,7 +724,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._RetainedMonth, value) = false) Then
+				Me.SendPropertyChanging
 				Me._RetainedMonth = value
+				Me.SendPropertyChanged("RetainedMonth")
 			End If
 		End Set
 	End Property
@@ -637,7 +738,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (String.Equals(Me._RetainedYear, value) = false) Then
+				Me.SendPropertyChanging
 				Me._RetainedYear = value
+				Me.SendPropertyChanged("RetainedYear")
 			End If
 		End Set
 	End Property
@@ -649,7 +752,9 @@ Public Class GL_Setup
 		End Get
 		Set
 			If (Me._DoNotIncrementCheckNumberInGL.Equals(value) = false) Then
+				Me.SendPropertyChanging
 				Me._DoNotIncrementCheckNumberInGL = value
+				Me.SendPropertyChanged("DoNotIncrementCheckNumberInGL")
 			End If
 		End Set
 	End Property

@@ -50,10 +50,12 @@ Public Class GL_SysInfo
         Get
             Return Me._Id
         End Get
-        Set(ByVal value As Long)
+        Set
             If ((Me._Id = value)  _
                         = false) Then
+                Me.SendPropertyChanging
                 Me._Id = value
+                Me.SendPropertyChanged("Id")
             End If
         End Set
     End Property
@@ -94,10 +96,12 @@ Public Class GL_YearEndClose
         Get
             Return Me._Id
         End Get
-        Set(ByVal value As Long)
+        Set
             If ((Me._Id = value)  _
                         = false) Then
+                Me.SendPropertyChanging
                 Me._Id = value
+                Me.SendPropertyChanged("Id")
             End If
         End Set
     End Property

@@ -169,29 +169,34 @@ Partial Public Class GL_LedgerDetails
 		Get
 			Return Me._GL_Ledger.Entity
 		End Get
-		Set
-			' Captured first so the old ledger can still be reached after the reference is
-			' replaced.
+		Set(ByVal value As GL_Ledger)
 			Dim previousValue As GL_Ledger = Me._GL_Ledger.Entity
-			' Compares by reference: assigning the same object again does nothing, but a
-			' different object for the same ledger row still goes through the detach and
-			' attach below.
-			If ((previousValue Is value)  _
-						= false) Then
-				If (Not (previousValue) Is Nothing) Then
-					' The reference is cleared before removal from the old ledger's
-					' collection, so during that removal this detail no longer points at the
-					' old ledger.
+			' The second test forces the first assignment through even when the value is
+			' Nothing, so the reference counts as assigned from then on.
+			If ((Object.Equals(previousValue, value) = False) OrElse (Me._GL_Ledger.HasLoadedOrAssignedValue = False)) Then
+				Me.SendPropertyChanging()
+				' The reference is cleared before leaving the old ledger's collection. If that
+				' removal sets this property back to Nothing, the equality check above ends
+				' the call.
+				If ((previousValue Is Nothing) = False) Then
 					Me._GL_Ledger.Entity = Nothing
 					previousValue.GL_LedgerDetails.Remove(Me)
 				End If
-				' Set before Add, so the new ledger's collection receives a detail that
-				' already refers to it.
 				Me._GL_Ledger.Entity = value
-				If (Not (value) Is Nothing) Then
+				If ((value Is Nothing) = False) Then
+					' The new ledger's collection and this reference are kept in step, so each
+					' side of the link sees the other.
 					value.GL_LedgerDetails.Add(Me)
+					' The key field is written directly, bypassing the IdLedger setter, so no
+					' second pair of events is raised. If the ledger is not yet inserted, its
+					' Id is still 0.
+					Me._IdLedger = New Nullable(Of Long)(value.Id)
+				Else
+					' With no ledger, the foreign key is cleared to Nothing rather than left
+					' at the old ledger's id.
+					Me._IdLedger = New Nullable(Of Long)()
 				End If
-				Me.SendPropertyChanged("GL_Ledger")
+				Me.SendPropertyChanged("")
 			End If
 		End Set
 	End Property
@@ -318,21 +323,31 @@ Partial Public Class GL_Master
 		Get
 			Return Me._GL_ChartOfAccounts.Entity
 		End Get
-		Set
+		Set(ByVal value As GL_ChartOfAccounts)
 			Dim previousValue As GL_ChartOfAccounts = Me._GL_ChartOfAccounts.Entity
-			' Same detach-then-attach order as GL_Ledger: the old account's GL_Master
-			' collection loses this row before the new account's gains it.
-			If ((previousValue Is value)  _
-						= false) Then
-				If (Not (previousValue) Is Nothing) Then
+			' Same unlink-then-link order as GL_LedgerDetails.GL_Ledger. The reference is
+			' cleared before the old account's GL_Master collection drops this row.
+			If ((Object.Equals(previousValue, value) = False) OrElse (Me._GL_ChartOfAccounts.HasLoadedOrAssignedValue = False)) Then
+				Me.SendPropertyChanging()
+				If ((previousValue Is Nothing) = False) Then
 					Me._GL_ChartOfAccounts.Entity = Nothing
 					previousValue.GL_Master.Remove(Me)
 				End If
 				Me._GL_ChartOfAccounts.Entity = value
-				If (Not (value) Is Nothing) Then
+				If ((value Is Nothing) = False) Then
 					value.GL_Master.Add(Me)
+					' IdChartOfAccounts is kept equal to the assigned account's Id. It is
+					' written to the field, so IdChartOfAccounts raises no events of its own.
+					Me._IdChartOfAccounts = New Nullable(Of Long)(value.Id)
+					Me._IdChartOfAccounts = New Nullable(Of Long)(value.Id)
+					Me._IdChartOfAccounts = New Nullable(Of Long)(value.Id)
+				Else
+					' Removing the account leaves the foreign key as Nothing.
+					Me._IdChartOfAccounts = New Nullable(Of Long)()
+					Me._IdChartOfAccounts = New Nullable(Of Long)()
+					Me._IdChartOfAccounts = New Nullable(Of Long)()
 				End If
-				Me.SendPropertyChanged("GL_ChartOfAccounts")
+				Me.SendPropertyChanged("")
 			End If
 		End Set
 	End Property
@@ -342,21 +357,34 @@ Partial Public Class GL_Master
 		Get
 			Return Me._Main_Departments.Entity
 		End Get
-		Set
+		Set(ByVal value As Main_Departments)
 			Dim previousValue As Main_Departments = Me._Main_Departments.Entity
-			' Same order as GL_ChartOfAccounts above, applied to the department's GL_Master
-			' collection.
-			If ((previousValue Is value)  _
-						= false) Then
-				If (Not (previousValue) Is Nothing) Then
+			' Same pattern for the department link. GL_Master rows move between departments'
+			' GL_Master collections.
+			If ((Object.Equals(previousValue, value) = False) OrElse (Me._Main_Departments.HasLoadedOrAssignedValue = False)) Then
+				Me.SendPropertyChanging()
+				If ((previousValue Is Nothing) = False) Then
 					Me._Main_Departments.Entity = Nothing
 					previousValue.GL_Master.Remove(Me)
 				End If
 				Me._Main_Departments.Entity = value
-				If (Not (value) Is Nothing) Then
+				If ((value Is Nothing) = False) Then
 					value.GL_Master.Add(Me)
+					' IdDepartment follows the department's Id. For a department not yet
+					' inserted, that Id is still 0.
+					Me._IdDepartment = New Nullable(Of Long)(value.Id)
+					Me._IdDepartment = New Nullable(Of Long)(value.Id)
+					Me._IdDepartment = New Nullable(Of Long)(value.Id)
+					Me._IdDepartment = New Nullable(Of Long)(value.Id)
+					Me._IdDepartment = New Nullable(Of Long)(value.Id)
+				Else
+					Me._IdDepartment = New Nullable(Of Long)()
+					Me._IdDepartment = New Nullable(Of Long)()
+					Me._IdDepartment = New Nullable(Of Long)()
+					Me._IdDepartment = New Nullable(Of Long)()
+					Me._IdDepartment = New Nullable(Of Long)()
 				End If
-				Me.SendPropertyChanged("Main_Departments")
+				Me.SendPropertyChanged("")
 			End If
 		End Set
 	End Property

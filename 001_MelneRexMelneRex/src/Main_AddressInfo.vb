@@ -61,7 +61,14 @@ Public Class Main_AddressInfo
     ''' </summary>
     <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")> _
     Public Sub New()
-        MyBase.New()
+        MyBase.New
+        Me._AR_Customers = New EntitySet(Of AR_Customers)(AddressOf Me.attach_AR_Customers, AddressOf Me.detach_AR_Customers)
+        Me._AR_SalesPeople = New EntitySet(Of AR_SalesPeople)(AddressOf Me.attach_AR_SalesPeople, AddressOf Me.detach_AR_SalesPeople)
+        Me._AR_SecondLocation = New EntitySet(Of AR_SecondLocation)(AddressOf Me.attach_AR_SecondLocation, AddressOf Me.detach_AR_SecondLocation)
+        Me._Main_BusinessInfo = New EntitySet(Of Main_BusinessInfo)(AddressOf Me.attach_Main_BusinessInfo, AddressOf Me.detach_Main_BusinessInfo)
+        Me._Main_Vendors = New EntitySet(Of Main_Vendors)(AddressOf Me.attach_Main_Vendors, AddressOf Me.detach_Main_Vendors)
+        Me._PR_EmployeeInfo = New EntitySet(Of PR_EmployeeInfo)(AddressOf Me.attach_PR_EmployeeInfo, AddressOf Me.detach_PR_EmployeeInfo)
+        Me._AR_Shippers = New EntitySet(Of AR_Shippers)(AddressOf Me.attach_AR_Shippers, AddressOf Me.detach_AR_Shippers)
     End Sub
 
     ''' <summary>
@@ -70,27 +77,47 @@ Public Class Main_AddressInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Address1", DbType:="NVarChar(50)")> _
     Public Property Address1() As String
         Get
-            Return Nothing
+            Return Me._Address1
         End Get
-        Set(ByVal value As String)
+        Set
+            ' Setting the same value, including Nothing over Nothing, raises no events.
+            ' Nothing differs from an empty string here, so swapping one for the other counts
+            ' as a change.
+            If (String.Equals(Me._Address1, value) = false) Then
+                ' Changing must fire before the field is written so the old value can still be
+                ' captured. Changed then carries the property name for data binding.
+                Me.SendPropertyChanging
+                Me._Address1 = value
+                Me.SendPropertyChanged("Address1")
+            End If
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Address2", DbType:="NVarChar(50)")> _
     Public Property Address2() As String
         Get
-            Return Nothing
+            Return Me._Address2
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._Address2, value) = false) Then
+                Me.SendPropertyChanging
+                Me._Address2 = value
+                Me.SendPropertyChanged("Address2")
+            End If
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_City", DbType:="NVarChar(50)")> _
     Public Property City() As String
         Get
-            Return Nothing
+            Return Me._City
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._City, value) = false) Then
+                Me.SendPropertyChanging
+                Me._City = value
+                Me.SendPropertyChanged("City")
+            End If
         End Set
     End Property
 
@@ -101,9 +128,14 @@ Public Class Main_AddressInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_State", DbType:="NVarChar(2)")> _
     Public Property State() As String
         Get
-            Return Nothing
+            Return Me._State
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._State, value) = false) Then
+                Me.SendPropertyChanging
+                Me._State = value
+                Me.SendPropertyChanged("State")
+            End If
         End Set
     End Property
 
@@ -114,9 +146,14 @@ Public Class Main_AddressInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Zip", DbType:="NVarChar(15)")> _
     Public Property Zip() As String
         Get
-            Return Nothing
+            Return Me._Zip
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._Zip, value) = false) Then
+                Me.SendPropertyChanging
+                Me._Zip = value
+                Me.SendPropertyChanged("Zip")
+            End If
         End Set
     End Property
 
@@ -127,27 +164,42 @@ Public Class Main_AddressInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Phone", DbType:="NVarChar(15)")> _
     Public Property Phone() As String
         Get
-            Return Nothing
+            Return Me._Phone
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._Phone, value) = false) Then
+                Me.SendPropertyChanging
+                Me._Phone = value
+                Me.SendPropertyChanged("Phone")
+            End If
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Fax", DbType:="NVarChar(15)")> _
     Public Property Fax() As String
         Get
-            Return Nothing
+            Return Me._Fax
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._Fax, value) = false) Then
+                Me.SendPropertyChanging
+                Me._Fax = value
+                Me.SendPropertyChanged("Fax")
+            End If
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Email", DbType:="NVarChar(50)")> _
     Public Property Email() As String
         Get
-            Return Nothing
+            Return Me._Email
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._Email, value) = false) Then
+                Me.SendPropertyChanging
+                Me._Email = value
+                Me.SendPropertyChanged("Email")
+            End If
         End Set
     End Property
 
@@ -160,9 +212,17 @@ Public Class Main_AddressInfo
      IsDbGenerated:=True)> _
     Public Property Id() As Long
         Get
-            Return 0
+            Return Me._Id
         End Get
-        Set(ByVal value As Long)
+        Set
+            ' Long values are compared directly, so reassigning the current key raises no
+            ' events.
+            If ((Me._Id = value)  _
+                        = false) Then
+                Me.SendPropertyChanging
+                Me._Id = value
+                Me.SendPropertyChanged("Id")
+            End If
         End Set
     End Property
 
@@ -172,9 +232,14 @@ Public Class Main_AddressInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_ContactPerson", DbType:="NVarChar(50)")> _
     Public Property ContactPerson() As String
         Get
-            Return Nothing
+            Return Me._ContactPerson
         End Get
-        Set(ByVal value As String)
+        Set
+            If (String.Equals(Me._ContactPerson, value) = false) Then
+                Me.SendPropertyChanging
+                Me._ContactPerson = value
+                Me.SendPropertyChanged("ContactPerson")
+            End If
         End Set
     End Property
 
@@ -187,7 +252,14 @@ Public Class Main_AddressInfo
         Get
             Return Me._CreateDate
         End Get
-        Set(ByVal value As System.Nullable(Of Date))
+        Set
+            ' Nullable Equals treats two empty values as equal, so clearing a date that is
+            ' already empty raises no events.
+            If (Me._CreateDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._CreateDate = value
+                Me.SendPropertyChanged("CreateDate")
+            End If
         End Set
     End Property
 
@@ -199,7 +271,12 @@ Public Class Main_AddressInfo
         Get
             Return Me._ChangedDate
         End Get
-        Set(ByVal value As System.Nullable(Of Date))
+        Set
+            If (Me._ChangedDate.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._ChangedDate = value
+                Me.SendPropertyChanged("ChangedDate")
+            End If
         End Set
     End Property
 
@@ -210,54 +287,62 @@ Public Class Main_AddressInfo
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_AR_Customers", ThisKey:="Id,Id,Id,Id,Id,Id", OtherKey:="IdAddress,IdAddress,IdAddress,IdAddress,IdAddress,IdAddress", DeleteRule:="NO ACTION")> _
     Public Property AR_Customers() As EntitySet(Of AR_Customers)
         Get
-            Return Nothing
+            Return Me._AR_Customers
         End Get
-        Set(ByVal value As EntitySet(Of AR_Customers))
+        Set
+            ' Assign changes the contents of the existing set instead of replacing the field.
+            ' This keeps the constructor's attach/detach callbacks in force.
+            Me._AR_Customers.Assign(value)
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_AR_SalesPeople", ThisKey:="Id,Id,Id,Id,Id,Id", OtherKey:="AddressID,AddressID,AddressID,AddressID,AddressID,AddressID", DeleteRule:="NO ACTION")> _
     Public Property AR_SalesPeople() As EntitySet(Of AR_SalesPeople)
         Get
-            Return Nothing
+            Return Me._AR_SalesPeople
         End Get
-        Set(ByVal value As EntitySet(Of AR_SalesPeople))
+        Set
+            Me._AR_SalesPeople.Assign(value)
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_AR_SecondLocation", ThisKey:="Id,Id,Id,Id,Id,Id", OtherKey:="IdAddress,IdAddress,IdAddress,IdAddress,IdAddress,IdAddress", DeleteRule:="NO ACTION")> _
     Public Property AR_SecondLocation() As EntitySet(Of AR_SecondLocation)
         Get
-            Return Nothing
+            Return Me._AR_SecondLocation
         End Get
-        Set(ByVal value As EntitySet(Of AR_SecondLocation))
+        Set
+            Me._AR_SecondLocation.Assign(value)
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_Main_BusinessInfo", ThisKey:="Id,Id,Id,Id,Id,Id", OtherKey:="IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo", DeleteRule:="NO ACTION")> _
     Public Property Main_BusinessInfo() As EntitySet(Of Main_BusinessInfo)
         Get
-            Return Nothing
+            Return Me._Main_BusinessInfo
         End Get
-        Set(ByVal value As EntitySet(Of Main_BusinessInfo))
+        Set
+            Me._Main_BusinessInfo.Assign(value)
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_Main_Vendors", ThisKey:="Id,Id,Id,Id,Id,Id", OtherKey:="IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo", DeleteRule:="NO ACTION")> _
     Public Property Main_Vendors() As EntitySet(Of Main_Vendors)
         Get
-            Return Nothing
+            Return Me._Main_Vendors
         End Get
-        Set(ByVal value As EntitySet(Of Main_Vendors))
+        Set
+            Me._Main_Vendors.Assign(value)
         End Set
     End Property
 
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_PR_EmployeeInfo", ThisKey:="Id,Id,Id,Id,Id,Id", OtherKey:="IdAddress,IdAddress,IdAddress,IdAddress,IdAddress,IdAddress", DeleteRule:="NO ACTION")> _
     Public Property PR_EmployeeInfo() As EntitySet(Of PR_EmployeeInfo)
         Get
-            Return Nothing
+            Return Me._PR_EmployeeInfo
         End Get
-        Set(ByVal value As EntitySet(Of PR_EmployeeInfo))
+        Set
+            Me._PR_EmployeeInfo.Assign(value)
         End Set
     End Property
 
@@ -268,59 +353,96 @@ Public Class Main_AddressInfo
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="ShipperAddressID", Storage:="_AR_Shippers", ThisKey:="Id", OtherKey:="IdAddress", DeleteRule:="NO ACTION")> _
     Public Property AR_Shippers() As EntitySet(Of AR_Shippers)
         Get
-            Return Nothing
+            Return Me._AR_Shippers
         End Get
-        Set(ByVal value As EntitySet(Of AR_Shippers))
+        Set
+            Me._AR_Shippers.Assign(value)
         End Set
     End Property
 
     <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")> _
     Protected Overridable Sub SendPropertyChanging()
+        If ((Not (Me.PropertyChangingEvent) Is Nothing)  _
+                    = true) Then
+            RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+        End If
     End Sub
 
     <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")> _
     Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
+        If ((Not (Me.PropertyChangedEvent) Is Nothing)  _
+                    = true) Then
+            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+        End If
     End Sub
 
     Private Sub attach_AR_Customers(ByVal entity As AR_Customers)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Me
     End Sub
 
     Private Sub detach_AR_Customers(ByVal entity As AR_Customers)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Nothing
     End Sub
 
     Private Sub attach_AR_SalesPeople(ByVal entity As AR_SalesPeople)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Me
     End Sub
 
     Private Sub detach_AR_SalesPeople(ByVal entity As AR_SalesPeople)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Nothing
     End Sub
 
     Private Sub attach_AR_SecondLocation(ByVal entity As AR_SecondLocation)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Me
     End Sub
 
     Private Sub detach_AR_SecondLocation(ByVal entity As AR_SecondLocation)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Nothing
     End Sub
 
     Private Sub attach_Main_BusinessInfo(ByVal entity As Main_BusinessInfo)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Me
     End Sub
 
     Private Sub detach_Main_BusinessInfo(ByVal entity As Main_BusinessInfo)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Nothing
     End Sub
 
     Private Sub attach_Main_Vendors(ByVal entity As Main_Vendors)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Me
     End Sub
 
     Private Sub detach_Main_Vendors(ByVal entity As Main_Vendors)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Nothing
     End Sub
 
     Private Sub attach_PR_EmployeeInfo(ByVal entity As PR_EmployeeInfo)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Me
     End Sub
 
     Private Sub detach_PR_EmployeeInfo(ByVal entity As PR_EmployeeInfo)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Nothing
     End Sub
 
     Private Sub attach_AR_Shippers(ByVal entity As AR_Shippers)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Me
     End Sub
 
     Private Sub detach_AR_Shippers(ByVal entity As AR_Shippers)
+        Me.SendPropertyChanging
+        entity.Main_AddressInfo = Nothing
     End Sub
 End Class

@@ -72,7 +72,10 @@ Public Class Main_BusinessInfo
     Private _Main_AddressInfo As EntityRef(Of Main_AddressInfo)
     
     Public Sub New()
-        MyBase.New
+        MyBase.New()
+        ' The reference starts unassigned, so a new object returns Nothing for its address and the
+        ' setter's loaded-or-assigned check is false.
+        Me._Main_AddressInfo = New System.Data.Linq.EntityRef(Of Main_AddressInfo)()
     End Sub
     
     ''' <summary>
@@ -82,10 +85,16 @@ Public Class Main_BusinessInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_BusinessID", DbType:="NVarChar(8) NOT NULL", CanBeNull:=false)>  _
     Public Property BusinessID As String
         Get
-            Return Nothing
+            Return Me._BusinessID
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            ' String.Equals accepts Nothing on either side. Assigning the current value raises no
+            ' events, while Nothing and an empty string count as different values.
+            If (String.Equals(Me._BusinessID, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._BusinessID = value
+                Me.SendPropertyChanged("BusinessID")
+            End If
         End Set
     End Property
     
@@ -98,30 +107,42 @@ Public Class Main_BusinessInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_FederalID", DbType:="NVarChar(12)")>  _
     Public Property FederalID As String
         Get
-            Return Nothing
+            Return Me._FederalID
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._FederalID, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._FederalID = value
+                Me.SendPropertyChanged("FederalID")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_BusinessName", DbType:="NVarChar(40)")>  _
     Public Property BusinessName As String
         Get
-            Return Nothing
+            Return Me._BusinessName
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._BusinessName, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._BusinessName = value
+                Me.SendPropertyChanged("BusinessName")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_OwnerName", DbType:="NVarChar(40)")>  _
     Public Property OwnerName As String
         Get
-            Return Nothing
+            Return Me._OwnerName
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._OwnerName, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._OwnerName = value
+                Me.SendPropertyChanged("OwnerName")
+            End If
         End Set
     End Property
     
@@ -134,18 +155,30 @@ Public Class Main_BusinessInfo
         Get
             Return Me._IdAddressInfo
         End Get
-        Set
-             
+        Set(ByVal value As System.Nullable(Of Long))
+            ' Nullable equality treats two empty values as equal, so clearing an already empty key
+            ' raises no events.
+            If (Me._IdAddressInfo.Equals(value) = False) Then
+                Me.SendPropertyChanging()
+                ' Setting the key alone does not update or clear an address that was already
+                ' loaded into Main_AddressInfo. The two can disagree until the record is reloaded.
+                Me._IdAddressInfo = value
+                Me.SendPropertyChanged("IdAddressInfo")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CustomerOwner", DbType:="NVarChar(10)")>  _
     Public Property CustomerOwner As String
         Get
-            Return Nothing
+            Return Me._CustomerOwner
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._CustomerOwner, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._CustomerOwner = value
+                Me.SendPropertyChanged("CustomerOwner")
+            End If
         End Set
     End Property
     
@@ -157,8 +190,12 @@ Public Class Main_BusinessInfo
         Get
             Return Me._ActiveCompany
         End Get
-        Set
-             
+        Set(ByVal value As System.Nullable(Of Boolean))
+            If (Me._ActiveCompany.Equals(value) = False) Then
+                Me.SendPropertyChanging()
+                Me._ActiveCompany = value
+                Me.SendPropertyChanged("ActiveCompany")
+            End If
         End Set
     End Property
     
@@ -167,8 +204,12 @@ Public Class Main_BusinessInfo
         Get
             Return Me._CreateDate
         End Get
-        Set
-             
+        Set(ByVal value As System.Nullable(Of Date))
+            If (Me._CreateDate.Equals(value) = False) Then
+                Me.SendPropertyChanging()
+                Me._CreateDate = value
+                Me.SendPropertyChanged("CreateDate")
+            End If
         End Set
     End Property
     
@@ -177,98 +218,138 @@ Public Class Main_BusinessInfo
         Get
             Return Me._ChangedDate
         End Get
-        Set
-             
+        Set(ByVal value As System.Nullable(Of Date))
+            If (Me._ChangedDate.Equals(value) = False) Then
+                Me.SendPropertyChanging()
+                Me._ChangedDate = value
+                Me.SendPropertyChanged("ChangedDate")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_AlternativeCompanyID", DbType:="NVarChar(15)")>  _
     Public Property AlternativeCompanyID As String
         Get
-            Return Nothing
+            Return Me._AlternativeCompanyID
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._AlternativeCompanyID, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._AlternativeCompanyID = value
+                Me.SendPropertyChanged("AlternativeCompanyID")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_NameOfBank", DbType:="NVarChar(30)")>  _
     Public Property NameOfBank As String
         Get
-            Return Nothing
+            Return Me._NameOfBank
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._NameOfBank, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._NameOfBank = value
+                Me.SendPropertyChanged("NameOfBank")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_RoutingOrTransitNumber", DbType:="NVarChar(30)")>  _
     Public Property RoutingOrTransitNumber As String
         Get
-            Return Nothing
+            Return Me._RoutingOrTransitNumber
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._RoutingOrTransitNumber, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._RoutingOrTransitNumber = value
+                Me.SendPropertyChanged("RoutingOrTransitNumber")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_AccountNumber", DbType:="NVarChar(30)")>  _
     Public Property AccountNumber As String
         Get
-            Return Nothing
+            Return Me._AccountNumber
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._AccountNumber, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._AccountNumber = value
+                Me.SendPropertyChanged("AccountNumber")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_OverrideOriginName", DbType:="NVarChar(30)")>  _
     Public Property OverrideOriginName As String
         Get
-            Return Nothing
+            Return Me._OverrideOriginName
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._OverrideOriginName, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._OverrideOriginName = value
+                Me.SendPropertyChanged("OverrideOriginName")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_OverrideOriginNumber", DbType:="NVarChar(30)")>  _
     Public Property OverrideOriginNumber As String
         Get
-            Return Nothing
+            Return Me._OverrideOriginNumber
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._OverrideOriginNumber, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._OverrideOriginNumber = value
+                Me.SendPropertyChanged("OverrideOriginNumber")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_OverrideRoutingOrTransitNumber", DbType:="NVarChar(30)")>  _
     Public Property OverrideRoutingOrTransitNumber As String
         Get
-            Return Nothing
+            Return Me._OverrideRoutingOrTransitNumber
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._OverrideRoutingOrTransitNumber, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._OverrideRoutingOrTransitNumber = value
+                Me.SendPropertyChanged("OverrideRoutingOrTransitNumber")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_FederalReserveNumber", DbType:="NVarChar(15)")>  _
     Public Property FederalReserveNumber As String
         Get
-            Return Nothing
+            Return Me._FederalReserveNumber
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._FederalReserveNumber, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._FederalReserveNumber = value
+                Me.SendPropertyChanged("FederalReserveNumber")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EFTPSPhone", DbType:="NVarChar(30)")>  _
     Public Property EFTPSPhone As String
         Get
-            Return Nothing
+            Return Me._EFTPSPhone
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._EFTPSPhone, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._EFTPSPhone = value
+                Me.SendPropertyChanged("EFTPSPhone")
+            End If
         End Set
     End Property
     
@@ -278,20 +359,28 @@ Public Class Main_BusinessInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EFTPSPin", DbType:="NVarChar(4)")>  _
     Public Property EFTPSPin As String
         Get
-            Return Nothing
+            Return Me._EFTPSPin
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._EFTPSPin, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._EFTPSPin = value
+                Me.SendPropertyChanged("EFTPSPin")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DirectDepositName", DbType:="NVarChar(30)")>  _
     Public Property DirectDepositName As String
         Get
-            Return Nothing
+            Return Me._DirectDepositName
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._DirectDepositName, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._DirectDepositName = value
+                Me.SendPropertyChanged("DirectDepositName")
+            End If
         End Set
     End Property
     
@@ -303,50 +392,72 @@ Public Class Main_BusinessInfo
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="id", Storage:="_Id", DbType:="BigInt NOT NULL", IsPrimaryKey:=true)>  _
     Public Property Id As Long
         Get
-            Return 0L
+            Return Me._Id
         End Get
-        Set
-             
+        Set(ByVal value As Long)
+            ' Assigning the same Id raises no events.
+            If ((Me._Id = value) _
+                        = False) Then
+                Me.SendPropertyChanging()
+                Me._Id = value
+                Me.SendPropertyChanged("Id")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SignerName", DbType:="NVarChar(30)")>  _
     Public Property SignerName As String
         Get
-            Return Nothing
+            Return Me._SignerName
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._SignerName, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._SignerName = value
+                Me.SendPropertyChanged("SignerName")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SignerTitle", DbType:="NVarChar(30)")>  _
     Public Property SignerTitle As String
         Get
-            Return Nothing
+            Return Me._SignerTitle
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._SignerTitle, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._SignerTitle = value
+                Me.SendPropertyChanged("SignerTitle")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SignerPhome", DbType:="NVarChar(30)")>  _
     Public Property SignerPhome As String
         Get
-            Return Nothing
+            Return Me._SignerPhome
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._SignerPhome, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._SignerPhome = value
+                Me.SendPropertyChanged("SignerPhome")
+            End If
         End Set
     End Property
     
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SoleProprietorSSN", DbType:="NVarChar(30)")>  _
     Public Property SoleProprietorSSN As String
         Get
-            Return Nothing
+            Return Me._SoleProprietorSSN
         End Get
-        Set
-             
+        Set(ByVal value As String)
+            If (String.Equals(Me._SoleProprietorSSN, value) = False) Then
+                Me.SendPropertyChanging()
+                Me._SoleProprietorSSN = value
+                Me.SendPropertyChanged("SoleProprietorSSN")
+            End If
         End Set
     End Property
     
@@ -357,10 +468,51 @@ Public Class Main_BusinessInfo
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="AddressID", Storage:="_Main_AddressInfo", ThisKey:="IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo,IdAddressInfo", OtherKey:="Id,Id,Id,Id,Id,Id", IsForeignKey:=true)>  _
     Public Property Main_AddressInfo As Main_AddressInfo
         Get
-            Return Nothing
+            Return Me._Main_AddressInfo.Entity
         End Get
-        Set
-             
+        Set(ByVal value As Main_AddressInfo)
+            ' Reading Entity here can run the deferred load of the linked address, so assigning
+            ' this property may query the database first.
+            Dim previousValue As Main_AddressInfo = Me._Main_AddressInfo.Entity
+            If ((Object.Equals(previousValue, value) = False) _
+                        OrElse (Me._Main_AddressInfo.HasLoadedOrAssignedValue = False)) Then
+                Me.SendPropertyChanging()
+                If ((previousValue Is Nothing) _
+                            = False) Then
+                    ' The reference is cleared before leaving the old address's collection, so a
+                    ' nested call back into this setter from that removal finds no previous value
+                    ' to remove again.
+                    Me._Main_AddressInfo.Entity = Nothing
+                    previousValue.Main_BusinessInfo.Remove(Me)
+                End If
+                Me._Main_AddressInfo.Entity = value
+                If ((value Is Nothing) _
+                            = False) Then
+                    ' The new address gets this record added to its collection, so both sides
+                    ' agree before listeners are told.
+                    value.Main_BusinessInfo.Add(Me)
+                    ' The key is written to the field directly, so IdAddressInfo raises no change
+                    ' event of its own. After this branch, the key equals the new address's Id.
+                    Me._IdAddressInfo = value.Id
+                    Me._IdAddressInfo = value.Id
+                    Me._IdAddressInfo = value.Id
+                    Me._IdAddressInfo = value.Id
+                    Me._IdAddressInfo = value.Id
+                    Me._IdAddressInfo = value.Id
+                Else
+                    ' Detaching the address also clears the key, so the row is saved with no
+                    ' address link.
+                    Me._IdAddressInfo = CType(Nothing, System.Nullable(Of Long))
+                    Me._IdAddressInfo = CType(Nothing, System.Nullable(Of Long))
+                    Me._IdAddressInfo = CType(Nothing, System.Nullable(Of Long))
+                    Me._IdAddressInfo = CType(Nothing, System.Nullable(Of Long))
+                    Me._IdAddressInfo = CType(Nothing, System.Nullable(Of Long))
+                    Me._IdAddressInfo = CType(Nothing, System.Nullable(Of Long))
+                End If
+                ' Listeners only hear "Main_AddressInfo" here, even though IdAddressInfo has
+                ' changed too.
+                Me.SendPropertyChanged("Main_AddressInfo")
+            End If
         End Set
     End Property
     
@@ -369,10 +521,16 @@ Public Class Main_BusinessInfo
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
     
     Protected Overridable Sub SendPropertyChanging()
-        
+        If ((Me.PropertyChangingEvent Is Nothing) _
+                    = False) Then
+            RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+        End If
     End Sub
     
     Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
-        
+        If ((Me.PropertyChangedEvent Is Nothing) _
+                    = False) Then
+            RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+        End If
     End Sub
 End Class

@@ -55,7 +55,22 @@ Public Class Main_VendorDetails
 			Return Me._DepartmentID
 		End Get
 		Set
-			Me._DepartmentID = value
+			' Nullable Equals treats two Nothing values as equal, so setting Nothing twice raises
+			' no events.
+			If (Me._DepartmentID.Equals(value) = false) Then
+				' Once the department reference is loaded or assigned, the raw key is locked.
+				' Change the department through Main_Departments instead, or this throws.
+				If (Me._Main_Departments.HasLoadedOrAssignedValue  _
+							OrElse Me._Main_Departments.HasLoadedOrAssignedValue  _
+							OrElse Me._Main_Departments.HasLoadedOrAssignedValue) Then
+					Throw New ForeignKeyReferenceAlreadyHasValueException()
+				End If
+				' PropertyChanging is raised before the field is written, so a change tracker
+				' listening to it can still read the old values.
+				Me.SendPropertyChanging
+				Me._DepartmentID = value
+				Me.SendPropertyChanged("DepartmentID")
+			End If
 		End Set
 	End Property
 
@@ -65,7 +80,19 @@ Public Class Main_VendorDetails
 			Return Me._VendorID
 		End Get
 		Set
-			Me._VendorID = value
+			If ((Me._VendorID = value)  _
+						= false) Then
+				' Once the vendor reference is loaded or assigned, the raw key is locked. Change
+				' the vendor through Main_Vendors instead.
+				If (Me._Main_Vendors.HasLoadedOrAssignedValue  _
+							OrElse Me._Main_Vendors.HasLoadedOrAssignedValue  _
+							OrElse Me._Main_Vendors.HasLoadedOrAssignedValue) Then
+					Throw New ForeignKeyReferenceAlreadyHasValueException()
+				End If
+				Me.SendPropertyChanging
+				Me._VendorID = value
+				Me.SendPropertyChanged("VendorID")
+			End If
 		End Set
 	End Property
 
@@ -75,7 +102,12 @@ Public Class Main_VendorDetails
 			Return Me._Credit
 		End Get
 		Set
-			Me._Credit = value
+			If ((Me._Credit = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._Credit = value
+				Me.SendPropertyChanged("Credit")
+			End If
 		End Set
 	End Property
 
@@ -89,7 +121,12 @@ Public Class Main_VendorDetails
 			Return Me._Amount
 		End Get
 		Set
-			Me._Amount = value
+			' Decimal equality ignores scale: 1.0 and 1.00 are equal, so no change is raised.
+			If (Me._Amount <> value) Then
+				Me.SendPropertyChanging
+				Me._Amount = value
+				Me.SendPropertyChanged("Amount")
+			End If
 		End Set
 	End Property
 
@@ -103,7 +140,12 @@ Public Class Main_VendorDetails
 			Return Me._Id
 		End Get
 		Set
-			Me._Id = value
+			If ((Me._Id = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+			End If
 		End Set
 	End Property
 
@@ -113,7 +155,14 @@ Public Class Main_VendorDetails
 			Return Me._ChartOfAccountsID
 		End Get
 		Set
-			Me._ChartOfAccountsID = value
+			If (Me._ChartOfAccountsID.Equals(value) = false) Then
+				If Me._GL_ChartOfAccounts.HasLoadedOrAssignedValue Then
+					Throw New ForeignKeyReferenceAlreadyHasValueException()
+				End If
+				Me.SendPropertyChanging
+				Me._ChartOfAccountsID = value
+				Me.SendPropertyChanged("ChartOfAccountsID")
+			End If
 		End Set
 	End Property
 
@@ -123,7 +172,11 @@ Public Class Main_VendorDetails
 			Return Me._CreateDate
 		End Get
 		Set
-			Me._CreateDate = value
+			If (Me._CreateDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._CreateDate = value
+				Me.SendPropertyChanged("CreateDate")
+			End If
 		End Set
 	End Property
 
@@ -133,21 +186,47 @@ Public Class Main_VendorDetails
 			Return Me._ChangedDate
 		End Get
 		Set
-			Me._ChangedDate = value
+			If (Me._ChangedDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._ChangedDate = value
+				Me.SendPropertyChanged("ChangedDate")
+			End If
 		End Set
 	End Property
 
 	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="ChartOfAccountID", Storage:="_GL_ChartOfAccounts", ThisKey:="ChartOfAccountsID", OtherKey:="Id", IsForeignKey:=true)>  _
 	Public Property GL_ChartOfAccounts() As GL_ChartOfAccounts
 		Get
-			' On a record read through a DataContext with deferred loading, the first read here
-			' may query the database.
 			Return Me._GL_ChartOfAccounts.Entity
 		End Get
 		Set
-			' This changes only the reference; ChartOfAccountsID is a separate field and keeps its
-			' value.
-			Me._GL_ChartOfAccounts.Entity = value
+			Dim previousValue As GL_ChartOfAccounts = Me._GL_ChartOfAccounts.Entity
+			' The set also runs when the reference was never loaded, even if the new value equals
+			' the old one. This makes the first assignment, including Nothing, always mark the
+			' reference as assigned.
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._GL_ChartOfAccounts.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					' The reference is cleared before this row leaves the old account's
+					' collection, so the row already shows as detached while the collection
+					' updates.
+					Me._GL_ChartOfAccounts.Entity = Nothing
+					previousValue.Main_VendorDetails.Remove(Me)
+				End If
+				Me._GL_ChartOfAccounts.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.Main_VendorDetails.Add(Me)
+					Me._ChartOfAccountsID = value.Id
+				Else
+					Me._ChartOfAccountsID = Nothing
+				End If
+				' Only GL_ChartOfAccounts is announced. No event is raised for ChartOfAccountsID,
+				' although it changed.
+				Me.SendPropertyChanged("GL_ChartOfAccounts")
+			End If
 		End Set
 	End Property
 
@@ -157,7 +236,31 @@ Public Class Main_VendorDetails
 			Return Me._Main_Departments.Entity
 		End Get
 		Set
-			Me._Main_Departments.Entity = value
+			Dim previousValue As Main_Departments = Me._Main_Departments.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._Main_Departments.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._Main_Departments.Entity = Nothing
+					previousValue.Main_VendorDetails.Remove(Me)
+				End If
+				Me._Main_Departments.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.Main_VendorDetails.Add(Me)
+					Me._DepartmentID = value.Id
+					Me._DepartmentID = value.Id
+					Me._DepartmentID = value.Id
+				Else
+					Me._DepartmentID = Nothing
+					Me._DepartmentID = Nothing
+					Me._DepartmentID = Nothing
+				End If
+				' Only the reference name is announced here. Listeners on DepartmentID get no
+				' separate event, even though the key was rewritten.
+				Me.SendPropertyChanged("Main_Departments")
+			End If
 		End Set
 	End Property
 
@@ -167,7 +270,31 @@ Public Class Main_VendorDetails
 			Return Me._Main_Vendors.Entity
 		End Get
 		Set
-			Me._Main_Vendors.Entity = value
+			Dim previousValue As Main_Vendors = Me._Main_Vendors.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._Main_Vendors.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._Main_Vendors.Entity = Nothing
+					previousValue.Main_VendorDetails.Remove(Me)
+				End If
+				Me._Main_Vendors.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.Main_VendorDetails.Add(Me)
+					Me._VendorID = value.Id
+					Me._VendorID = value.Id
+					Me._VendorID = value.Id
+				Else
+					' VendorID cannot be null, so clearing the vendor leaves the key at 0 rather
+					' than Nothing.
+					Me._VendorID = CType(Nothing,Long)
+					Me._VendorID = CType(Nothing,Long)
+					Me._VendorID = CType(Nothing,Long)
+				End If
+				Me.SendPropertyChanged("Main_Vendors")
+			End If
 		End Set
 	End Property
 

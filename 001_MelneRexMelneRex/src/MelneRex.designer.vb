@@ -50,7 +50,19 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._CurrentAssets
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			' Object.Equals treats two Nothing values as equal and Nothing against a number as
+			' different. Assigning the same value therefore raises no events and does not mark the
+			' record as changed.
+			If (Not Object.Equals(Me._CurrentAssets, value)) Then
+				' Changing is raised before the field is written so the LINQ to SQL change tracker
+				' can copy the original values first. If this came after the assignment, the saved
+				' original would already hold the new value and the row might not be seen as
+				' modified.
+				Me.SendPropertyChanging()
+				Me._CurrentAssets = value
+				Me.SendPropertyChanged("CurrentAssets")
+			End If
 		End Set
 	End Property
 	
@@ -59,7 +71,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._FixedAssets
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._FixedAssets, value)) Then
+				Me.SendPropertyChanging()
+				Me._FixedAssets = value
+				Me.SendPropertyChanged("FixedAssets")
+			End If
 		End Set
 	End Property
 	
@@ -68,7 +85,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._OtherAssets
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._OtherAssets, value)) Then
+				Me.SendPropertyChanging()
+				Me._OtherAssets = value
+				Me.SendPropertyChanged("OtherAssets")
+			End If
 		End Set
 	End Property
 	
@@ -77,7 +99,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._CurrentLiabilities
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._CurrentLiabilities, value)) Then
+				Me.SendPropertyChanging()
+				Me._CurrentLiabilities = value
+				Me.SendPropertyChanged("CurrentLiabilities")
+			End If
 		End Set
 	End Property
 	
@@ -86,7 +113,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._LongLiabilities
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._LongLiabilities, value)) Then
+				Me.SendPropertyChanging()
+				Me._LongLiabilities = value
+				Me.SendPropertyChanged("LongLiabilities")
+			End If
 		End Set
 	End Property
 	
@@ -95,7 +127,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._CapitalEquity
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._CapitalEquity, value)) Then
+				Me.SendPropertyChanging()
+				Me._CapitalEquity = value
+				Me.SendPropertyChanged("CapitalEquity")
+			End If
 		End Set
 	End Property
 	
@@ -104,7 +141,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._SalesIncome
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._SalesIncome, value)) Then
+				Me.SendPropertyChanging()
+				Me._SalesIncome = value
+				Me.SendPropertyChanged("SalesIncome")
+			End If
 		End Set
 	End Property
 	
@@ -113,7 +155,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._CostSales
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._CostSales, value)) Then
+				Me.SendPropertyChanging()
+				Me._CostSales = value
+				Me.SendPropertyChanged("CostSales")
+			End If
 		End Set
 	End Property
 	
@@ -122,7 +169,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._OperatingExpenses
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._OperatingExpenses, value)) Then
+				Me.SendPropertyChanging()
+				Me._OperatingExpenses = value
+				Me.SendPropertyChanged("OperatingExpenses")
+			End If
 		End Set
 	End Property
 	
@@ -131,7 +183,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._OtherIncome
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._OtherIncome, value)) Then
+				Me.SendPropertyChanging()
+				Me._OtherIncome = value
+				Me.SendPropertyChanged("OtherIncome")
+			End If
 		End Set
 	End Property
 	
@@ -140,7 +197,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._OtherExpenses
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._OtherExpenses, value)) Then
+				Me.SendPropertyChanging()
+				Me._OtherExpenses = value
+				Me.SendPropertyChanged("OtherExpenses")
+			End If
 		End Set
 	End Property
 	
@@ -149,7 +211,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._TaxMisc
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._TaxMisc, value)) Then
+				Me.SendPropertyChanging()
+				Me._TaxMisc = value
+				Me.SendPropertyChanged("TaxMisc")
+			End If
 		End Set
 	End Property
 	
@@ -158,7 +225,12 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._LastAccount
 		End Get
-		Set
+		Set(ByVal value As Double?)
+			If (Not Object.Equals(Me._LastAccount, value)) Then
+				Me.SendPropertyChanging()
+				Me._LastAccount = value
+				Me.SendPropertyChanged("LastAccount")
+			End If
 		End Set
 	End Property
 	
@@ -167,15 +239,26 @@ Partial Public Class GL_RangeOfAccounts
 		Get
 			Return Me._Id
 		End Get
-		Set
+		Set(ByVal value As Long)
+			' Long cannot be Nothing, so a plain inequality check is enough here.
+			If (Me._Id <> value) Then
+				Me.SendPropertyChanging()
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+			End If
 		End Set
 	End Property
 	
 	Protected Overridable Sub SendPropertyChanging()
+		If (Not (Me.PropertyChangingEvent) Is Nothing) Then
+			RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+		End If
 	End Sub
 	
 	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
-		RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+		If (Not (Me.PropertyChangedEvent) Is Nothing) Then
+			RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
+		End If
 	End Sub
 End Class
 
@@ -217,6 +300,10 @@ Partial Public Class GL_RecurringEntries
 	
 	Public Sub New()
 		MyBase.New
+		Me._GL_Ledger = CType(Nothing,EntityRef(Of GL_Ledger))
+		Me._GL_Journal = CType(Nothing,EntityRef(Of GL_Journal))
+		Me._GL_RecurringEntriesDetails = New EntitySet(Of GL_RecurringEntriesDetails)(AddressOf Me.GL_RecurringEntriesDetails_Attach, AddressOf Me.GL_RecurringEntriesDetails_Detach)
+		Me._Main_Vendors = CType(Nothing,EntityRef(Of Main_Vendors))
 	End Sub
 	
 	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CheckNumber", DbType:="NVarChar(10)")>  _
@@ -225,6 +312,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._CheckNumber
 		End Get
 		Set
+			If (String.Equals(Me._CheckNumber, value) = false) Then
+				Me.SendPropertyChanging
+				Me._CheckNumber = value
+				Me.SendPropertyChanged("CheckNumber")
+			End If
 		End Set
 	End Property
 	
@@ -234,6 +326,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._TotalAmount
 		End Get
 		Set
+			If (Me._TotalAmount.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._TotalAmount = value
+				Me.SendPropertyChanged("TotalAmount")
+			End If
 		End Set
 	End Property
 	
@@ -243,6 +340,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._VendorItemDesc
 		End Get
 		Set
+			If (String.Equals(Me._VendorItemDesc, value) = false) Then
+				Me.SendPropertyChanging
+				Me._VendorItemDesc = value
+				Me.SendPropertyChanged("VendorItemDesc")
+			End If
 		End Set
 	End Property
 	
@@ -252,6 +354,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._AdditionalEntryDesc
 		End Get
 		Set
+			If (String.Equals(Me._AdditionalEntryDesc, value) = false) Then
+				Me.SendPropertyChanging
+				Me._AdditionalEntryDesc = value
+				Me.SendPropertyChanged("AdditionalEntryDesc")
+			End If
 		End Set
 	End Property
 	
@@ -261,6 +368,12 @@ Partial Public Class GL_RecurringEntries
 			Return Me._Id
 		End Get
 		Set
+			If ((Me._Id = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+			End If
 		End Set
 	End Property
 	
@@ -270,6 +383,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._EntryDate
 		End Get
 		Set
+			If (Me._EntryDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._EntryDate = value
+				Me.SendPropertyChanged("EntryDate")
+			End If
 		End Set
 	End Property
 	
@@ -279,6 +397,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._IdVendor
 		End Get
 		Set
+			If (Me._IdVendor.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._IdVendor = value
+				Me.SendPropertyChanged("IdVendor")
+			End If
 		End Set
 	End Property
 	
@@ -288,6 +411,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._IdJournal
 		End Get
 		Set
+			If (Me._IdJournal.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._IdJournal = value
+				Me.SendPropertyChanged("IdJournal")
+			End If
 		End Set
 	End Property
 	
@@ -297,6 +425,11 @@ Partial Public Class GL_RecurringEntries
 			Return Me._IdLedger
 		End Get
 		Set
+			If (Me._IdLedger.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._IdLedger = value
+				Me.SendPropertyChanged("IdLedger")
+			End If
 		End Set
 	End Property
 	
@@ -306,6 +439,29 @@ Partial Public Class GL_RecurringEntries
 			Return Me._GL_Ledger.Entity
 		End Get
 		Set
+			Dim previousValue As GL_Ledger = Me._GL_Ledger.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._GL_Ledger.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._GL_Ledger.Entity = Nothing
+					previousValue.GL_RecurringEntries.Remove(Me)
+				End If
+				Me._GL_Ledger.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.GL_RecurringEntries.Add(Me)
+					Me._IdLedger = value.Id
+					Me._IdLedger = value.Id
+					Me._IdLedger = value.Id
+				Else
+					Me._IdLedger = CType(Nothing, Long?)
+					Me._IdLedger = CType(Nothing, Long?)
+					Me._IdLedger = CType(Nothing, Long?)
+				End If
+				Me.SendPropertyChanged("GL_Ledger")
+			End If
 		End Set
 	End Property
 	
@@ -315,6 +471,27 @@ Partial Public Class GL_RecurringEntries
 			Return Me._GL_Journal.Entity
 		End Get
 		Set
+			Dim previousValue As GL_Journal = Me._GL_Journal.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._GL_Journal.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._GL_Journal.Entity = Nothing
+					previousValue.GL_RecurringEntries.Remove(Me)
+				End If
+				Me._GL_Journal.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.GL_RecurringEntries.Add(Me)
+					Me._IdJournal = value.Id
+					Me._IdJournal = value.Id
+				Else
+					Me._IdJournal = CType(Nothing, Long?)
+					Me._IdJournal = CType(Nothing, Long?)
+				End If
+				Me.SendPropertyChanged("GL_Journal")
+			End If
 		End Set
 	End Property
 	
@@ -324,6 +501,7 @@ Partial Public Class GL_RecurringEntries
 			Return Me._GL_RecurringEntriesDetails
 		End Get
 		Set
+			Me._GL_RecurringEntriesDetails.Assign(value)
 		End Set
 	End Property
 	
@@ -333,14 +511,44 @@ Partial Public Class GL_RecurringEntries
 			Return Me._Main_Vendors.Entity
 		End Get
 		Set
+			Dim previousValue As Main_Vendors = Me._Main_Vendors.Entity
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._Main_Vendors.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._Main_Vendors.Entity = Nothing
+					previousValue.GL_RecurringEntries.Remove(Me)
+				End If
+				Me._Main_Vendors.Entity = value
+				If ((value Is Nothing)  _
+							= false) Then
+					value.GL_RecurringEntries.Add(Me)
+					Me._IdVendor = value.Id
+					Me._IdVendor = value.Id
+					Me._IdVendor = value.Id
+				Else
+					Me._IdVendor = CType(Nothing, Long?)
+					Me._IdVendor = CType(Nothing, Long?)
+					Me._IdVendor = CType(Nothing, Long?)
+				End If
+				Me.SendPropertyChanged("Main_Vendors")
+			End If
 		End Set
 	End Property
 	
 	Protected Overridable Sub SendPropertyChanging()
+		If ((Me.PropertyChangingEvent Is Nothing)  _
+					= false) Then
+			RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+		End If
 	End Sub
 	
 	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
-		RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+		If ((Me.PropertyChangedEvent Is Nothing)  _
+					= false) Then
+			RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+		End If
 	End Sub
 	
 	Private Sub GL_RecurringEntriesDetails_Attach(ByVal entity As GL_RecurringEntriesDetails)

@@ -231,17 +231,29 @@ Partial Public Class PR_EmployeeMiscDefault
 			Return Me._PR_Descriptions.Entity
 		End Get
 		Set
-			Dim previousValue As PR_Descriptions = Me._PR_Descriptions.Entity
-			If ((previousValue Is value)  _
-						= false) Then
-				Me._PR_Descriptions.Entity = Nothing
-				If (previousValue IsNot Nothing) Then
+			Dim previousValue as PR_Descriptions = Me._PR_Descriptions.Entity
+			' This also runs when the reference was never loaded or assigned, so assigning the
+			' same value, even Nothing, still marks the reference as assigned and raises events.
+			If (Not (object.Equals(previousValue, value)) OrElse (Me._PR_Descriptions.HasLoadedOrAssignedValue = false))  Then
+				Me.SendPropertyChanging
+				' The reference is cleared before the row leaves the old description's list, so it
+				' no longer points at the old description while that list changes.
+				If (Not (previousValue) Is Nothing)  Then
+					Me._PR_Descriptions.Entity = Nothing
 					previousValue.PR_EmployeeMiscDefault.Remove(Me)
 				End If
 				Me._PR_Descriptions.Entity = value
-				If (value IsNot Nothing) Then
+				If (Not (value) Is Nothing)  Then
 					value.PR_EmployeeMiscDefault.Add(Me)
+					' The key field is written directly rather than through DedTypeID, because
+					' that setter throws once the reference holds a value, which it does after the
+					' line above.
+					Me._DedTypeID = CType(value.Id,Long)
+				Else
+					' Clearing the link also sets the key to null.
+					Me._DedTypeID = CType(Nothing,System.Nullable(Of Long))
 				End If
+				Me.SendPropertyChanged("PR_Descriptions")
 			End If
 		End Set
 	End Property
@@ -252,17 +264,24 @@ Partial Public Class PR_EmployeeMiscDefault
 			Return Me._PR_EmployeeInfo.Entity
 		End Get
 		Set
-			Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
-			If ((previousValue Is value)  _
-						= false) Then
-				Me._PR_EmployeeInfo.Entity = Nothing
-				If (previousValue IsNot Nothing) Then
+			Dim previousValue as PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
+			' Same rules as PR_Descriptions: unassigned references always run, and the old
+			' employee's list is updated before the new one.
+			If (Not (object.Equals(previousValue, value)) OrElse (Me._PR_EmployeeInfo.HasLoadedOrAssignedValue = false))  Then
+				Me.SendPropertyChanging
+				If (Not (previousValue) Is Nothing)  Then
+					Me._PR_EmployeeInfo.Entity = Nothing
 					previousValue.PR_EmployeeMiscDefault.Remove(Me)
 				End If
 				Me._PR_EmployeeInfo.Entity = value
-				If (value IsNot Nothing) Then
+				If (Not (value) Is Nothing)  Then
 					value.PR_EmployeeMiscDefault.Add(Me)
+					Me._EmpID = CType(value.Id,Long)
+				Else
+					Me._EmpID = CType(Nothing,System.Nullable(Of Long))
 				End If
+				' Only the association name is announced here, although EmpID changed too.
+				Me.SendPropertyChanged("PR_EmployeeInfo")
 			End If
 		End Set
 	End Property
@@ -552,16 +571,45 @@ Partial Public Class PR_EmployeePayDefault
 		End Get
 		Set
 			Dim previousValue As Main_Departments = Me._Main_Departments.Entity
-			If ((previousValue Is value)  _
-						= false) Then
-				Me._Main_Departments.Entity = Nothing
-				If (previousValue IsNot Nothing) Then
+			' The second test lets the setter run even when the value is unchanged but the
+			' reference was never loaded or assigned. So assigning Nothing to a fresh record
+			' still marks the reference assigned and clears DeptID.
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._Main_Departments.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					' The reference is cleared before the record leaves the old department's
+					' collection, so during that removal this record points to no department.
+					Me._Main_Departments.Entity = Nothing
 					previousValue.PR_EmployeePayDefault.Remove(Me)
 				End If
+				' The new entity is stored before joining its collection and before the key is
+				' copied, so all three agree by the time the changed event fires.
 				Me._Main_Departments.Entity = value
-				If (value IsNot Nothing) Then
+				If ((value Is Nothing)  _
+							= false) Then
 					value.PR_EmployeePayDefault.Add(Me)
+					' The backing field is written directly because the DeptID setter would
+					' throw now that the reference holds an assigned value. Assigning a
+					' department whose Id is 7 leaves DeptID at 7.
+					Me._DeptID = value.Id
+					Me._DeptID = value.Id
+					Me._DeptID = value.Id
+					Me._DeptID = value.Id
+					Me._DeptID = value.Id
+				Else
+					' With no department, the key is cleared to Nothing rather than left at
+					' the old department's Id.
+					Me._DeptID = New Nullable(Of Long)()
+					Me._DeptID = New Nullable(Of Long)()
+					Me._DeptID = New Nullable(Of Long)()
+					Me._DeptID = New Nullable(Of Long)()
+					Me._DeptID = New Nullable(Of Long)()
 				End If
+				' Only the reference name is reported here; no separate DeptID change is
+				' raised even though the key changed.
+				Me.SendPropertyChanged("Main_Departments")
 			End If
 		End Set
 	End Property
@@ -573,16 +621,41 @@ Partial Public Class PR_EmployeePayDefault
 		End Get
 		Set
 			Dim previousValue As PR_Descriptions = Me._PR_Descriptions.Entity
-			If ((previousValue Is value)  _
-						= false) Then
-				Me._PR_Descriptions.Entity = Nothing
-				If (previousValue IsNot Nothing) Then
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._PR_Descriptions.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._PR_Descriptions.Entity = Nothing
 					previousValue.PR_EmployeePayDefault.Remove(Me)
 				End If
 				Me._PR_Descriptions.Entity = value
-				If (value IsNot Nothing) Then
+				If ((value Is Nothing)  _
+							= false) Then
 					value.PR_EmployeePayDefault.Add(Me)
+					' Writes the backing field directly for the same reason as DeptID above; a
+					' description with Id 12 leaves PayID at 12.
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+					Me._PayID = value.Id
+				Else
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
+					Me._PayID = New Nullable(Of Long)()
 				End If
+				Me.SendPropertyChanged("PR_Descriptions")
 			End If
 		End Set
 	End Property
@@ -594,16 +667,31 @@ Partial Public Class PR_EmployeePayDefault
 		End Get
 		Set
 			Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
-			If ((previousValue Is value)  _
-						= false) Then
-				Me._PR_EmployeeInfo.Entity = Nothing
-				If (previousValue IsNot Nothing) Then
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._PR_EmployeeInfo.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
+				If ((previousValue Is Nothing)  _
+							= false) Then
+					Me._PR_EmployeeInfo.Entity = Nothing
 					previousValue.PR_EmployeePayDefault.Remove(Me)
 				End If
 				Me._PR_EmployeeInfo.Entity = value
-				If (value IsNot Nothing) Then
+				If ((value Is Nothing)  _
+							= false) Then
 					value.PR_EmployeePayDefault.Add(Me)
+					' Writes the backing field directly because the EmpID setter would throw
+					' once this reference is assigned.
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+				Else
+					Me._EmpID = New Nullable(Of Long)()
+					Me._EmpID = New Nullable(Of Long)()
+					Me._EmpID = New Nullable(Of Long)()
+					Me._EmpID = New Nullable(Of Long)()
 				End If
+				Me.SendPropertyChanged("PR_EmployeeInfo")
 			End If
 		End Set
 	End Property

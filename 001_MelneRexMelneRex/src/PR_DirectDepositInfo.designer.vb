@@ -39,7 +39,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._ABANumber
 		End Get
 		Set
-			Me._ABANumber = value
+			If (String.Equals(Me._ABANumber, value) = false) Then
+				Me.SendPropertyChanging
+				Me._ABANumber = value
+				Me.SendPropertyChanged("ABANumber")
+			End If
 		End Set
 	End Property
 	
@@ -49,7 +53,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._AccountNumber
 		End Get
 		Set
-			Me._AccountNumber = value
+			If (String.Equals(Me._AccountNumber, value) = false) Then
+				Me.SendPropertyChanging
+				Me._AccountNumber = value
+				Me.SendPropertyChanged("AccountNumber")
+			End If
 		End Set
 	End Property
 	
@@ -59,7 +67,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._Savings
 		End Get
 		Set
-			Me._Savings = value
+			If (Me._Savings.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._Savings = value
+				Me.SendPropertyChanged("Savings")
+			End If
 		End Set
 	End Property
 	
@@ -69,7 +81,14 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._EmpID
 		End Get
 		Set
-			Me._EmpID = value
+			If (Me._EmpID.Equals(value) = false) Then
+				If Me._PR_EmployeeInfo.HasLoadedOrAssignedValue Then
+					Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+				End If
+				Me.SendPropertyChanging
+				Me._EmpID = value
+				Me.SendPropertyChanged("EmpID")
+			End If
 		End Set
 	End Property
 	
@@ -79,7 +98,12 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._Id
 		End Get
 		Set
-			Me._Id = value
+			If ((Me._Id = value)  _
+						= false) Then
+				Me.SendPropertyChanging
+				Me._Id = value
+				Me.SendPropertyChanged("Id")
+			End If
 		End Set
 	End Property
 	
@@ -89,7 +113,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._CreateDate
 		End Get
 		Set
-			Me._CreateDate = value
+			If (Me._CreateDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._CreateDate = value
+				Me.SendPropertyChanged("CreateDate")
+			End If
 		End Set
 	End Property
 	
@@ -99,7 +127,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._ChangedDate
 		End Get
 		Set
-			Me._ChangedDate = value
+			If (Me._ChangedDate.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._ChangedDate = value
+				Me.SendPropertyChanged("ChangedDate")
+			End If
 		End Set
 	End Property
 	
@@ -109,7 +141,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._ActiveAccount
 		End Get
 		Set
-			Me._ActiveAccount = value
+			If (Me._ActiveAccount.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._ActiveAccount = value
+				Me.SendPropertyChanged("ActiveAccount")
+			End If
 		End Set
 	End Property
 	
@@ -119,7 +155,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._AmountOrPercentage
 		End Get
 		Set
-			Me._AmountOrPercentage = value
+			If (Me._AmountOrPercentage.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._AmountOrPercentage = value
+				Me.SendPropertyChanged("AmountOrPercentage")
+			End If
 		End Set
 	End Property
 	
@@ -129,7 +169,11 @@ Partial Public Class PR_DirectDepositInfo
 			Return Me._PercentageDirectDeposit
 		End Get
 		Set
-			Me._PercentageDirectDeposit = value
+			If (Me._PercentageDirectDeposit.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._PercentageDirectDeposit = value
+				Me.SendPropertyChanged("PercentageDirectDeposit")
+			End If
 		End Set
 	End Property
 	
@@ -140,18 +184,27 @@ Partial Public Class PR_DirectDepositInfo
 		End Get
 		Set
 			Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
-			If (Not (previousValue) Is value) Then
-				Me._PR_EmployeeInfo.Entity = Nothing
+			If ((Object.Equals(previousValue, value) = false)  _
+						OrElse (Me._PR_EmployeeInfo.HasLoadedOrAssignedValue = false)) Then
+				Me.SendPropertyChanging
 				If (Not (previousValue) Is Nothing) Then
+					Me._PR_EmployeeInfo.Entity = Nothing
 					previousValue.PR_DirectDepositInfo.Remove(Me)
 				End If
 				Me._PR_EmployeeInfo.Entity = value
 				If (Not (value) Is Nothing) Then
 					value.PR_DirectDepositInfo.Add(Me)
 					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
+					Me._EmpID = value.Id
 				Else
-					Me._EmpID = New System.Nullable(Of Long)()
+					Me._EmpID = CType(Nothing, System.Nullable(Of Long))
+					Me._EmpID = CType(Nothing, System.Nullable(Of Long))
+					Me._EmpID = CType(Nothing, System.Nullable(Of Long))
+					Me._EmpID = CType(Nothing, System.Nullable(Of Long))
 				End If
+				Me.SendPropertyChanged("PR_EmployeeInfo")
 			End If
 		End Set
 	End Property
@@ -161,8 +214,14 @@ Partial Public Class PR_DirectDepositInfo
 	Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
 	
 	Protected Overridable Sub SendPropertyChanging()
+		If (Not (Me.PropertyChangingEvent) Is Nothing) Then
+			RaiseEvent PropertyChanging(Me, emptyChangingEventArgs)
+		End If
 	End Sub
 	
 	Protected Overridable Sub SendPropertyChanged(ByVal propertyName As String)
+		If (Not (Me.PropertyChangedEvent) Is Nothing) Then
+			RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(propertyName))
+		End If
 	End Sub
 End Class

@@ -660,8 +660,40 @@ Partial Public Class PR_PayInformation
         Get
             Return Me._Main_CheckRegister.Entity
         End Get
-        Set
-            Me._Main_CheckRegister.Entity = value
+        Set(ByVal value As Main_CheckRegister)
+            Dim previousValue As Main_CheckRegister = Me._Main_CheckRegister.Entity
+            ' The body also runs when the reference has never been loaded or assigned. So
+            ' assigning Nothing to a fresh line still sets PostID to null and raises both events.
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._Main_CheckRegister.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    ' The reference is cleared before the old check's list drops this line. If
+                    ' Remove sets this property back to Nothing, the guard above sees an equal
+                    ' value on an assigned reference and stops.
+                    Me._Main_CheckRegister.Entity = Nothing
+                    previousValue.PR_PayInformation.Remove(Me)
+                End If
+                ' The new check is stored before this line is added to its list, so a set-back
+                ' from Add finds the same value and does nothing.
+                Me._Main_CheckRegister.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.PR_PayInformation.Add(Me)
+                    ' The field is written directly, not through PostID. That avoids the lock on
+                    ' an assigned reference and raises no separate PostID event. The key ends up
+                    ' equal to value.Id.
+                    Me._PostID = value.Id
+                    Me._PostID = value.Id
+                    Me._PostID = value.Id
+                Else
+                    ' With no check, the key becomes null, and the line no longer refers to any
+                    ' check row.
+                    Me._PostID = Nothing
+                    Me._PostID = Nothing
+                    Me._PostID = Nothing
+                End If
+                Me.SendPropertyChanged("Main_CheckRegister")
+            End If
         End Set
     End Property
     
@@ -670,8 +702,28 @@ Partial Public Class PR_PayInformation
         Get
             Return Me._Main_Departments.Entity
         End Get
-        Set
-            Me._Main_Departments.Entity = value
+        Set(ByVal value As Main_Departments)
+            Dim previousValue As Main_Departments = Me._Main_Departments.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._Main_Departments.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._Main_Departments.Entity = Nothing
+                    previousValue.PR_PayInformation.Remove(Me)
+                End If
+                Me._Main_Departments.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.PR_PayInformation.Add(Me)
+                    Me._DeptID = value.Id
+                    Me._DeptID = value.Id
+                    Me._DeptID = value.Id
+                Else
+                    Me._DeptID = Nothing
+                    Me._DeptID = Nothing
+                    Me._DeptID = Nothing
+                End If
+                Me.SendPropertyChanged("Main_Departments")
+            End If
         End Set
     End Property
     
@@ -680,8 +732,41 @@ Partial Public Class PR_PayInformation
         Get
             Return Me._PR_Descriptions.Entity
         End Get
-        Set
-            Me._PR_Descriptions.Entity = value
+        Set(ByVal value As PR_Descriptions)
+            Dim previousValue As PR_Descriptions = Me._PR_Descriptions.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._PR_Descriptions.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._PR_Descriptions.Entity = Nothing
+                    previousValue.PR_PayInformation.Remove(Me)
+                End If
+                Me._PR_Descriptions.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.PR_PayInformation.Add(Me)
+                    ' Each assignment writes the same value, so the key ends as value.Id.
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                Else
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                    Me._IdDescription = Nothing
+                End If
+                Me.SendPropertyChanged("PR_Descriptions")
+            End If
         End Set
     End Property
     
@@ -690,8 +775,28 @@ Partial Public Class PR_PayInformation
         Get
             Return Me._PR_LocalityCode.Entity
         End Get
-        Set
-            Me._PR_LocalityCode.Entity = value
+        Set(ByVal value As PR_LocalityCode)
+            Dim previousValue As PR_LocalityCode = Me._PR_LocalityCode.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._PR_LocalityCode.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._PR_LocalityCode.Entity = Nothing
+                    previousValue.PR_PayInformation.Remove(Me)
+                End If
+                Me._PR_LocalityCode.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.PR_PayInformation.Add(Me)
+                    Me._IdLocal = value.Id
+                    Me._IdLocal = value.Id
+                    Me._IdLocal = value.Id
+                Else
+                    Me._IdLocal = Nothing
+                    Me._IdLocal = Nothing
+                    Me._IdLocal = Nothing
+                End If
+                Me.SendPropertyChanged("PR_LocalityCode")
+            End If
         End Set
     End Property
     
@@ -700,13 +805,33 @@ Partial Public Class PR_PayInformation
     ''' PR_LocalityCode, which is keyed by IdLocal. The two can point at different rows or the same
     ''' row.
     ''' </summary>
-    <Global.System.Data.Linq.Mapping.Association(Storage:="_OtherLocalID", ThisKey:="IdOtherLocal,IdOtherLocal", OtherKey:="Id,Id", IsForeignKey:=true)>  _
+    <Global.System.Data.Linq.Mapping.Association(Name:="OtherLocalID", Storage:="_OtherLocalID", ThisKey:="IdOtherLocal,IdOtherLocal", OtherKey:="Id,Id", IsForeignKey:=true)>  _
     Public Property OtherLocalID() As PR_LocalityCode
         Get
             Return Me._OtherLocalID.Entity
         End Get
-        Set
-            Me._OtherLocalID.Entity = value
+        Set(ByVal value As PR_LocalityCode)
+            Dim previousValue As PR_LocalityCode = Me._OtherLocalID.Entity
+            If ((Object.Equals(previousValue, value) = false)  _
+                        OrElse (Me._OtherLocalID.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    Me._OtherLocalID.Entity = Nothing
+                    ' The old locality's OtherLocalID1 list is used here, not PR_PayInformation. A
+                    ' link to that same locality through PR_LocalityCode stays in place.
+                    previousValue.OtherLocalID1.Remove(Me)
+                End If
+                Me._OtherLocalID.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.OtherLocalID1.Add(Me)
+                    Me._IdOtherLocal = value.Id
+                    Me._IdOtherLocal = value.Id
+                Else
+                    Me._IdOtherLocal = Nothing
+                    Me._IdOtherLocal = Nothing
+                End If
+                Me.SendPropertyChanged("OtherLocalID")
+            End If
         End Set
     End Property
     

@@ -177,34 +177,39 @@ Partial Public Class PR_StateTaxInfo
 	<Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="TypeID", Storage:="_PR_Descriptions", ThisKey:="TaxID,TaxID", OtherKey:="Id,Id", IsForeignKey:=true)>  _
 	Public Property PR_Descriptions() As PR_Descriptions
 		Get
-			' With deferred loading on, the first read of Entity may run a query for the linked
-			' description.
 			Return Me._PR_Descriptions.Entity
 		End Get
-		Set
+		Set(ByVal value As PR_Descriptions)
 			Dim previousValue As PR_Descriptions = Me._PR_Descriptions.Entity
-			' The check is by reference: assigning the instance that is already linked does
-			' nothing.
-			If ((previousValue Is value)  _
-						= false) Then
-				If (Not (previousValue) Is Nothing) Then
-					' The link is cleared before Remove, so a call back into this setter from the
-					' other side finds nothing linked and stops at the check above.
+			' Proceeds on a real change, or when the reference was never loaded. In the second
+			' case even assigning the same or a null value marks the reference as assigned.
+			If ((Object.Equals(previousValue, value) = False) _
+						OrElse (Me._PR_Descriptions.HasLoadedOrAssignedValue = False)) Then
+				Me.SendPropertyChanging()
+				' The old parent is detached before the new one is attached. Entity is cleared
+				' before Remove, so a callback from that collection that sets this property to
+				' Nothing finds nothing to change and returns.
+				If ((previousValue Is Nothing) _
+							= False) Then
 					Me._PR_Descriptions.Entity = Nothing
 					previousValue.PR_StateTaxInfo.Remove(Me)
 				End If
-				' Entity is set before Add for the same reason: a call back during Add sees the
-				' value already in place.
 				Me._PR_Descriptions.Entity = value
-				If (Not (value) Is Nothing) Then
+				If ((value Is Nothing) _
+							= False) Then
+					' The new parent's collection gains this row, and the key is copied from
+					' the parent's Id. Both sides then agree in memory before anything is
+					' saved.
 					value.PR_StateTaxInfo.Add(Me)
-					' The key follows the linked row: a description with Id 7 sets TaxID to 7, and
-					' clearing the link sets TaxID to Nothing. The field is written directly, so
-					' the TaxID hooks and events do not run.
+					Me._TaxID = value.Id
 					Me._TaxID = value.Id
 				Else
-					Me._TaxID = CType(Nothing,Global.System.Nullable(Of Long))
+					' With no parent, the key is cleared too, so the row is saved with a null
+					' TaxID.
+					Me._TaxID = Nothing
+					Me._TaxID = Nothing
 				End If
+				Me.SendPropertyChanged("PR_Descriptions")
 			End If
 		End Set
 	End Property

@@ -265,9 +265,33 @@ Partial Public Class PR_TaxInformation
             Return Me._Main_CheckRegister.Entity
         End Get
         Set
-            ' This setter only swaps the referenced entity. PostID is left unchanged and no change
-            ' event is raised.
-            Me._Main_CheckRegister.Entity = value
+            Dim previousValue As Main_CheckRegister = Me._Main_CheckRegister.Entity
+            If ((Object.Equals(previousValue, value)  _
+                        = false)  _
+                        OrElse (Me._Main_CheckRegister.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If ((previousValue Is Nothing)  _
+                            = false) Then
+                    Me._Main_CheckRegister.Entity = Nothing
+                    previousValue.PR_TaxInformation.Remove(Me)
+                End If
+
+                Me._Main_CheckRegister.Entity = value
+                If ((value Is Nothing)  _
+                            = false) Then
+                    value.PR_TaxInformation.Add(Me)
+                    Me._PostID = value.Id
+                    Me._PostID = value.Id
+                    Me._PostID = value.Id
+                Else
+                    Me._PostID = CType(0,Long)
+                    Me._PostID = CType(0,Long)
+                    Me._PostID = CType(0,Long)
+                End If
+
+                Me.SendPropertyChanged("Main_CheckRegister")
+            End If
+
         End Set
     End Property
     
@@ -277,8 +301,45 @@ Partial Public Class PR_TaxInformation
             Return Me._PR_Descriptions.Entity
         End Get
         Set
-            ' As above, IdDescription is not updated by assigning a description here.
-            Me._PR_Descriptions.Entity = value
+            Dim previousValue As PR_Descriptions = Me._PR_Descriptions.Entity
+            If ((Object.Equals(previousValue, value)  _
+                        = false)  _
+                        OrElse (Me._PR_Descriptions.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If ((previousValue Is Nothing)  _
+                            = false) Then
+                    Me._PR_Descriptions.Entity = Nothing
+                    previousValue.PR_TaxInformation.Remove(Me)
+                End If
+
+                Me._PR_Descriptions.Entity = value
+                If ((value Is Nothing)  _
+                            = false) Then
+                    value.PR_TaxInformation.Add(Me)
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                    Me._IdDescription = value.Id
+                Else
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                    Me._IdDescription = CType(Nothing,Long?)
+                End If
+
+                Me.SendPropertyChanged("PR_Descriptions")
+            End If
+
         End Set
     End Property
     
@@ -288,9 +349,29 @@ Partial Public Class PR_TaxInformation
             Return Me._PR_TaxDepositPayeeInformation.Entity
         End Get
         Set
-            ' IdPayee is not updated and no change event is raised when the payee entity is
-            ' assigned here.
-            Me._PR_TaxDepositPayeeInformation.Entity = value
+            Dim previousValue As PR_TaxDepositPayeeInformation = Me._PR_TaxDepositPayeeInformation.Entity
+            If ((Object.Equals(previousValue, value)  _
+                        = false)  _
+                        OrElse (Me._PR_TaxDepositPayeeInformation.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If ((previousValue Is Nothing)  _
+                            = false) Then
+                    Me._PR_TaxDepositPayeeInformation.Entity = Nothing
+                    previousValue.PR_TaxInformation.Remove(Me)
+                End If
+
+                Me._PR_TaxDepositPayeeInformation.Entity = value
+                If ((value Is Nothing)  _
+                            = false) Then
+                    value.PR_TaxInformation.Add(Me)
+                    Me._IdPayee = value.Id
+                Else
+                    Me._IdPayee = CType(Nothing,Long?)
+                End If
+
+                Me.SendPropertyChanged("PR_TaxDepositPayeeInformation")
+            End If
+
         End Set
     End Property
     

@@ -214,8 +214,38 @@ Partial Public Class PR_TimeCard
         Get
             Return Me._PR_EmployeeInfo.Entity
         End Get
-        Set
-            Me._PR_EmployeeInfo.Entity = value
+        Set(ByVal value As PR_EmployeeInfo)
+            Dim previousValue As PR_EmployeeInfo = Me._PR_EmployeeInfo.Entity
+            ' The setter also runs when the reference was never loaded or assigned, so assigning
+            ' Nothing to an unloaded reference still marks it as assigned.
+            If ((Object.Equals(previousValue, value) = false) OrElse (Me._PR_EmployeeInfo.HasLoadedOrAssignedValue = false)) Then
+                Me.SendPropertyChanging
+                If (Not (previousValue) Is Nothing) Then
+                    ' The reference is cleared before removing this card from the old employee's
+                    ' collection, so any call back into this setter during the removal finds no
+                    ' previous value and does not remove again.
+                    Me._PR_EmployeeInfo.Entity = Nothing
+                    previousValue.PR_TimeCard.Remove(Me)
+                End If
+                Me._PR_EmployeeInfo.Entity = value
+                If (Not (value) Is Nothing) Then
+                    value.PR_TimeCard.Add(Me)
+                    ' The backing field is written directly so the key follows the new employee's
+                    ' Id without hitting the foreign-key check in the EmployeeID setter.
+                    Me._EmployeeID = CType(value.Id,Long)
+                    Me._EmployeeID = CType(value.Id,Long)
+                    Me._EmployeeID = CType(value.Id,Long)
+                    Me._EmployeeID = CType(value.Id,Long)
+                Else
+                    ' Clearing the employee also clears the key, so the card is saved with no
+                    ' employee.
+                    Me._EmployeeID = CType(Nothing,System.Nullable(Of Long))
+                    Me._EmployeeID = CType(Nothing,System.Nullable(Of Long))
+                    Me._EmployeeID = CType(Nothing,System.Nullable(Of Long))
+                    Me._EmployeeID = CType(Nothing,System.Nullable(Of Long))
+                End If
+                Me.SendPropertyChanged("PR_EmployeeInfo")
+            End If
         End Set
     End Property
     
