@@ -133,7 +133,7 @@ namespace C1.Win.C1Input
 
         protected override void Dispose(bool disposing)
         {
-            if (disposing && DropDownPart != null)
+            if (disposing && DropDownPart != null && !DropDownPart.IsDisposed)
             {
                 DropDownOverlay.Hide(DropDownPart);
                 DropDownPart.Dispose();

@@ -112,6 +112,8 @@ namespace C1.Win.C1Input
             if (value == null || value is DBNull)
                 return editing ? "" : NullText;
             string format = FormatString;
+            if (format == null && value is DateTime)
+                format = ((DateTime)value).TimeOfDay == TimeSpan.Zero ? "d" : "G";
             IFormattable formattable = value as IFormattable;
             if (format != null && formattable != null)
                 return formattable.ToString(format, CultureInfo.CurrentCulture);

@@ -213,9 +213,10 @@ namespace C1.Win.C1List
                 return;
             if (!Focused)
                 Focus();
-            list.Open(SelectedIndex);
+            list.Prepare();
             bool right = DropdownPosition == DropdownPositionEnum.RightDown || DropdownPosition == DropdownPositionEnum.FauxTopRight;
             DropDownOverlay.Show(this, list, list.Size, right);
+            list.Open(SelectedIndex);
         }
 
         public void CloseCombo()
@@ -233,13 +234,20 @@ namespace C1.Win.C1List
             items.Add(cells);
             for (int i = Columns.Count; i < cells.Length; i++)
                 AddColumn(new C1DataColumn("Column" + i, null, false));
-            list.Invalidate();
+            RowsChanged();
         }
 
         public void ClearItems()
         {
             items.Clear();
             selectedIndex = -1;
+            RowsChanged();
+        }
+
+        void RowsChanged()
+        {
+            foreach (C1DisplayColumn c in split.DisplayColumns)
+                c.RowsChanged();
             list.Invalidate();
         }
 
@@ -284,9 +292,9 @@ namespace C1.Win.C1List
                     fields = TypeDescriptor.GetProperties(rows[0]);
                 if (fields == null)
                     AddColumn(new C1DataColumn("Value", null, true));
-                else
+                else // child lists (a LINQ entity's EntitySet) are no columns
                     foreach (PropertyDescriptor field in fields)
-                        if (field.PropertyType == typeof(string) || !typeof(IEnumerable).IsAssignableFrom(field.PropertyType))
+                        if (field.PropertyType == typeof(string) || field.PropertyType.IsArray || !typeof(IEnumerable).IsAssignableFrom(field.PropertyType))
                             AddColumn(new C1DataColumn(field.Name, field, false));
             }
             else if (!string.IsNullOrEmpty(propBag))
@@ -553,7 +561,7 @@ namespace C1.Win.C1List
 
         protected override void Dispose(bool disposing)
         {
-            if (disposing)
+            if (disposing && !list.IsDisposed)
             {
                 DropDownOverlay.Hide(list);
                 list.Dispose();

@@ -91,7 +91,7 @@ namespace C1.Win.C1List
     public class C1DisplayColumn
     {
         readonly C1Combo owner;
-        int width = -1;
+        int width = -1, fitWidth = -1;
 
         internal C1DisplayColumn(C1Combo owner, C1DataColumn column)
         {
@@ -106,9 +106,19 @@ namespace C1.Win.C1List
         /// <summary>Width in pixels; until set, as wide as the column's widest text.</summary>
         public int Width
         {
-            get { return width >= 0 ? width : owner.MeasureColumn(DataColumn); }
+            get
+            {
+                if (width >= 0)
+                    return width;
+                if (fitWidth < 0)
+                    fitWidth = owner.MeasureColumn(DataColumn);
+                return fitWidth;
+            }
             set { width = Math.Max(0, value); }
         }
+
+        /// <summary>Forgets the measured width when the rows change.</summary>
+        internal void RowsChanged() { fitWidth = -1; }
 
         public Style Style { get; } = new Style();
 
