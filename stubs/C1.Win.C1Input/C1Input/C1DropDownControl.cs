@@ -79,6 +79,7 @@ namespace C1.Win.C1Input
 
         void ButtonMouseDown(object sender, MouseEventArgs e)
         {
+            OnMouseDown(new MouseEventArgs(e.Button, e.Clicks, e.X + button.Left, e.Y + button.Top, e.Delta));
             if (e.Button != MouseButtons.Left)
                 return;
             if (button.UpDown)

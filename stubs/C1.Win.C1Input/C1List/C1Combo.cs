@@ -34,7 +34,18 @@ namespace C1.Win.C1List
             Splits = new SplitCollection(split);
             list = new ListPart(this);
             button.Dock = DockStyle.Right;
-            button.MouseDown += (s, e) => { if (e.Button == MouseButtons.Left) ToggleList(); };
+            // A click on the button is a click on the combo (callers refresh the list on MouseDown).
+            button.MouseDown += (s, e) =>
+            {
+                OnMouseDown(OnCombo(e));
+                if (e.Button == MouseButtons.Left)
+                    ToggleList();
+            };
+            button.MouseUp += (s, e) =>
+            {
+                OnMouseUp(OnCombo(e));
+                OnMouseClick(OnCombo(e));
+            };
             Controls.Add(button);
         }
 
@@ -213,10 +224,20 @@ namespace C1.Win.C1List
                 return;
             if (!Focused)
                 Focus();
+            ShowList();
+        }
+
+        void ShowList()
+        {
             list.Prepare();
             bool right = DropdownPosition == DropdownPositionEnum.RightDown || DropdownPosition == DropdownPositionEnum.FauxTopRight;
             DropDownOverlay.Show(this, list, list.Size, right);
             list.Open(SelectedIndex);
+        }
+
+        MouseEventArgs OnCombo(MouseEventArgs e)
+        {
+            return new MouseEventArgs(e.Button, e.Clicks, e.X + button.Left, e.Y + button.Top, e.Delta);
         }
 
         public void CloseCombo()
@@ -308,7 +329,8 @@ namespace C1.Win.C1List
                         AddColumn(new C1DataColumn("Column" + i, null, false));
             selectedIndex = -1;
             SyncIndexWithText();
-            list.Invalidate();
+            if (DroppedDown)
+                ShowList(); // rebound while open: the list shows the new rows
         }
 
         void AddColumn(C1DataColumn column)
