@@ -567,38 +567,37 @@ namespace C1.Win.C1FlexGrid
 
         // ----- row list changes -----
 
-        /// <summary>Called by the row collection after rows were added or removed.</summary>
+        /// <summary>Called by the row collection after rows were added, removed or made fixed.</summary>
         internal void RowsChanged()
         {
-            int count = _rows.Count;
-            if (_row >= count || _rowSel >= count)
-            {
-                int r = Math.Min(_row, count - 1);
-                if (r < _rows.Fixed) r = count > _rows.Fixed ? _rows.Fixed : -1;
-                SetCursorSilently(r);
-            }
-            else if (_row < 0 && count > _rows.Fixed && _cols.Count > _cols.Fixed)
-            {
-                SetCursorSilently(_rows.Fixed);
-            }
+            ValidateCursor();
             LayoutChanged();
         }
 
         internal void ColsChanged()
         {
-            int count = _cols.Count;
-            if (_col >= count) { _col = count - 1; _colSel = Math.Min(_colSel, count - 1); }
-            if (_row >= 0 && _col < 0) { _row = _rowSel = -1; }
-            else if (_row < 0 && _rows.Count > _rows.Fixed && count > _cols.Fixed) SetCursorSilently(_rows.Fixed);
+            ValidateCursor();
             LayoutChanged();
         }
 
-        private void SetCursorSilently(int row)
+        /// <summary>Keeps the cursor on a data cell: moved into range when rows or columns go, placed on
+        /// the first data cell when data appears (no events are raised).</summary>
+        private void ValidateCursor()
         {
-            _row = _rowSel = row;
-            if (row < 0) { _col = _colSel = -1; return; }
-            if (_col < _cols.Fixed || _col >= _cols.Count) _col = _colSel = Math.Min(_cols.Fixed, _cols.Count - 1);
-            if (_selectionMode != SelectionModeEnum.Cell && _selectionMode != SelectionModeEnum.Row && _selectionMode != SelectionModeEnum.ListBox) _colSel = _col;
+            int rows = _rows.Count, cols = _cols.Count;
+            bool hasData = rows > _rows.Fixed && cols > _cols.Fixed;
+            if (!hasData) { _row = _rowSel = _col = _colSel = -1; return; }
+            if (_row < 0)
+            {
+                _row = _rowSel = _rows.Fixed;
+                _col = _colSel = _cols.Fixed;
+                return;
+            }
+            int Clamp(int v, int lo, int hi) => v < lo ? lo : v > hi ? hi : v;
+            _row = Clamp(_row, _rows.Fixed, rows - 1);
+            _rowSel = Clamp(_rowSel, _rows.Fixed, rows - 1);
+            _col = Clamp(_col, _cols.Fixed, cols - 1);
+            _colSel = Clamp(_colSel, _cols.Fixed, cols - 1);
         }
 
         /// <summary>Appends a row holding the tab-separated values of <paramref name="item"/>, from column 0.</summary>

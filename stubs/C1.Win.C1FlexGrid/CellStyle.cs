@@ -104,7 +104,7 @@ namespace C1.Win.C1FlexGrid
 
         public int Count => _list.Count;
 
-        public CellStyle this[CellStyleEnum style] => this[style.ToString()];
+        public CellStyle this[CellStyleEnum style] => this[style == CellStyleEnum.Standard ? "Normal" : style.ToString()];
 
         /// <summary>The style of that name (names compare without case), or null.</summary>
         public CellStyle this[string name]

@@ -61,7 +61,7 @@ namespace C1.Win.C1FlexGrid
     public enum VisualStyle { Custom, Office2007Blue, Office2010Blue }
 
     /// <summary>The built-in styles of a grid's style collection (Standard is a caller's name for Normal).</summary>
-    public enum CellStyleEnum { Normal, Standard = Normal, Alternate, Fixed, Highlight, Focus, Editor, Disabled, Subtotal0 }
+    public enum CellStyleEnum { Normal, Alternate, Fixed, Highlight, Focus, Editor, Disabled, Subtotal0, Standard }
 }
 
 namespace C1.Win.C1FlexGrid.Util.BaseControls

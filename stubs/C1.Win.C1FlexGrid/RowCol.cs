@@ -270,11 +270,13 @@ namespace C1.Win.C1FlexGrid
 
         public abstract int Count { get; set; }
 
+        internal abstract void StructureChanged();
+
         /// <summary>How many leading rows (columns) are headers rather than data.</summary>
         public int Fixed
         {
             get => _fixed;
-            set { _fixed = Math.Max(0, value); if (_grid != null && Count < _fixed) Count = _fixed; _grid?.LayoutChanged(); }
+            set { _fixed = Math.Max(0, value); if (_grid != null && Count < _fixed) Count = _fixed; StructureChanged(); }
         }
 
         /// <summary>How many data rows (columns) after the fixed ones stay in place when scrolling.</summary>
@@ -301,6 +303,8 @@ namespace C1.Win.C1FlexGrid
         private readonly bool _snapshot;
 
         internal RowCollection(C1FlexGrid grid) : base(grid, 20) { }
+
+        internal override void StructureChanged() => _grid?.RowsChanged();
 
         private RowCollection(List<Row> rows) : base(null, 20) { _list = rows; _snapshot = true; }
 
@@ -425,6 +429,8 @@ namespace C1.Win.C1FlexGrid
         internal readonly List<Column> _list = new List<Column>();
 
         internal ColumnCollection(C1FlexGrid grid) : base(grid, 85) { }
+
+        internal override void StructureChanged() => _grid?.ColsChanged();
 
         /// <summary>The number of columns, fixed columns included; setting it adds or drops columns at the end.</summary>
         public override int Count
