@@ -125,7 +125,8 @@ namespace C1.Win.C1Input
         public void EndInit()
         {
             initializing = false;
-            ShowValue();
+            if (textValid)
+                ShowValue();
         }
 
         internal void FormatChanged()
@@ -170,7 +171,7 @@ namespace C1.Win.C1Input
 
         protected override void OnTextChanged(EventArgs e)
         {
-            if (!settingText && !initializing && DisplayFormat != null)
+            if (!settingText && DisplayFormat != null)
             {
                 object parsed;
                 textValid = TryParse(base.Text, CurrentFormat, out parsed);
