@@ -257,7 +257,7 @@ namespace C1.Win.C1FlexGrid
             }
             if (!SameValue(old, v))
             {
-                if (r.IsVisible && _redraw) Invalidate();
+                if (_redraw) Invalidate();
                 OnCellChanged(row, col);
             }
             return ok;
