@@ -1,6 +1,6 @@
+using System.Collections.Generic;
 using System.Data.Linq;
 using System.Windows.Forms;
-using C1.C1Zip;
 using WelsaNor;
 
 
@@ -12,6 +12,8 @@ namespace TorsaVan
     /// </summary>
     class Form1099BData
     {
+        public List<_1099BStateData> e1099B_TotalStateList;
+        public List<Form1099StateEntry> e1099B_DetailsStateList;
         //-------------------------------------//
 		// Header Record-Total Fields			//
 		//-------------------------------------//

@@ -86,6 +86,8 @@ namespace TorsaVan
     }
     class DivFormData
     {
+        public List<Form1099StateEntry> e1099DIVDetailStateList;
+        public List<DivFormData> e1099DIVTotalStateList;
         public string e1099DIV_TotalFederalIncomeTaxWithheldAmt;
         public string e1099DIV_TotalTotalOrdinaryDividendsAmt;
         public string e1099DIV_TotalQualifiedDividendsAmt;

@@ -1,5 +1,4 @@
 using WELSANOR;
-using dorvolio_util;
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -88,8 +87,8 @@ namespace TorsaVan
 
             ca.strQuarter = strReturnQuarter;
             ca.strReturnType = "REGULAR";
-            // The lookup key is year and quarter joined by a slash, for example "2023/4".
-            ca.strStateEIN = ce.getStateWithholdingAccount(strCompId, strTaxYear + "/" + strReturnQuarter);
+            // The DE7 is California's return, so the account is the company's California one.
+            ca.strStateEIN = ce.getStateWithholdingAccount(strCompId, "CA");
             ca.strStateEIN = ca.strStateEIN.Replace(" ", "");
             ca.strStateEIN = ca.strStateEIN.Replace("-", "");
             // Once spaces and dashes are removed, anything still non-numeric is blanked rather

@@ -24,9 +24,9 @@ namespace TorsaVan
             emp = con_obj2.getCheckRegisterEmployee(strCompId, 0, Convert.ToDateTime(strBegDate), Convert.ToDateTime(strEndDate), strState);
             return emp;
         }
-        public List<PayInfoQuarter> getPayInfoForQuarter(string strCompId, string strBegDate, string strEndDate, string strState)
+        public List<Payinfo> getPayInfoForQuarter(string strCompId, string strBegDate, string strEndDate, string strState)
         {
-            List<PayInfoQuarter> pay = new List<PayInfoQuarter>();
+            List<Payinfo> pay = new List<Payinfo>();
             DataUtilities db = new DataUtilities();
 
             pay = db.getPayinfoQuarter(strCompId, Convert.ToDateTime(strBegDate), Convert.ToDateTime(strEndDate), "");
@@ -43,18 +43,13 @@ namespace TorsaVan
         }
         public decimal getStateWagesForEmployee(string strCompId, string strBegDate, string strEndDate, string strState, string strEmpId)
         {
-            decimal c;
-            c = 0;
-            
-            
-            return c;
+            DataUtilities data = new DataUtilities();
+            return data.PayQuary(strCompId, Convert.ToInt64(strEmpId), Convert.ToDateTime(strBegDate), Convert.ToDateTime(strEndDate), strState);
         }
         public decimal getSUIWagesForEmployee(string strCompId, string strBegDate, string strEndDate, string strState, string strEmpId)
         {
-            decimal c;
-            c = 0;
-            
-            return c;
+            DataUtilities data = new DataUtilities();
+            return data.PayQuarySUIWagesForEmp(strCompId, Convert.ToInt64(strEmpId), Convert.ToDateTime(strBegDate), Convert.ToDateTime(strEndDate), strState);
         }
         /// <summary>
         /// Adds every state deduction amount across all of the employee's checks in the range. Each
@@ -63,7 +58,7 @@ namespace TorsaVan
         /// </summary>
         public decimal getStateDeductionForEmployee(string strCompId, string strBegDate, string strEndDate, string strState, string strEmpId)
         {
-            List<Dedinfo> ded = new List<Dedinfo>();
+            List<DeductionInformation> ded = new List<DeductionInformation>();
             MicrosoftAccess con_obj = new MicrosoftAccess();
             List<Checkreg> check = new List<Checkreg>();
             check = con_obj.connectToCheckregByEmp(strCompId, strEmpId, strBegDate, strEndDate);
@@ -72,7 +67,7 @@ namespace TorsaVan
             
             check.ForEach(ch => {
                 ded = con_obj.connectToStateDeadInfoByPostId(strCompId, ch.PostID, strState, strEmpId);
-                ded.ForEach(d => { c = c + d.Amount; });
+                ded.ForEach(d => { c = c + (decimal)d.Amount; });
 
             });
 

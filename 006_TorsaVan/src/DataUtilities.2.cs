@@ -8,14 +8,14 @@ namespace TorsaVan
     {
 
         /// <summary>
-        /// Collects regular pay lines for one state whose check falls between begDate and endDate,
-        /// inclusive at both ends.
+        /// Adds up the employee's regular pay lines for one state whose check falls between begDate
+        /// and endDate, inclusive at both ends.
         /// </summary>
-        public void PayQuary(string cmpId, long EmpID, DateTime begDate, DateTime endDate, string mState)
+        public decimal PayQuary(string cmpId, long EmpID, DateTime begDate, DateTime endDate, string mState)
         {
 
             EmployeeInfo eim = new EmployeeInfo();
-            CheckRegister car = new CheckRegister();
+            Checkreg car = new Checkreg();
             BusinessInfo bii = new BusinessInfo();
 
             PublicVariables pv = new PublicVariables(cmpId);
@@ -54,16 +54,18 @@ namespace TorsaVan
             // once.
             var list4 = qEmployeess.ToList();
 
+            decimal total = 0;
             foreach (var it in list4)
             {
-                DateTime? d = it.CheckDate;
+                if (it.empID == EmpID) total += it.TotalAmount ?? 0;
             }
+            return total;
         }
         /// <summary>
         /// Returns an AddressInfo that is never null. If no row has this id, every field keeps its
         /// default.
         /// </summary>
-        public AddressInfo getAdrressInfo1(long id, string cmpId)
+        public AddressInfo getAdrressInfo(long id, string cmpId)
         {
             AddressInfo addressInfo = new AddressInfo();
             PublicVariables pv = new PublicVariables(cmpId);

@@ -7,14 +7,14 @@ namespace TorsaVan
     partial class DataUtilities
     {
         /// <summary>
-        /// Sums nothing and returns nothing: each row's amount is read into a local and dropped.
-        /// Both date bounds are inclusive, so a check dated exactly on endDate still counts.
+        /// Adds up the employee's pay lines subject to the state's unemployment insurance. Both date
+        /// bounds are inclusive, so a check dated exactly on endDate still counts.
         /// </summary>
-        public void PayQuarySUIWagesForEmp(String cmpId, long EmpID,
+        public decimal PayQuarySUIWagesForEmp(String cmpId, long EmpID,
                                           DateTime begDate, DateTime endDate, String mState)
         {
             EmployeeInfo empInfo = new EmployeeInfo();
-            CheckRegister checkReg = new CheckRegister();
+            Checkreg checkReg = new Checkreg();
             BusinessInfo busInfo = new BusinessInfo();
 
             PublicVariables mPubVariables = new PublicVariables(cmpId);
@@ -30,7 +30,7 @@ namespace TorsaVan
                         join pt in paytypes on p.IdDescription equals pt.IdDescription
                         where p.Main_CheckRegister.CheckDate >= begDate
                         && p.Main_CheckRegister.CheckDate <= endDate
-                        && p.Main_CheckRegister.PR_EmployeeInfo.EmpID.Equals(EmpID)
+                        && p.Main_CheckRegister.IdEmployee == EmpID
                         && p.Main_CheckRegister.CheckType.Equals(2)
                         && (p.SUICode == mState || p.StateCode == mState)
                         && p.PayType == true
@@ -39,10 +39,12 @@ namespace TorsaVan
 
             // ToList runs the whole query against the database once, before the loop.
             var data = query.ToList();
+            decimal total = 0;
             foreach (var L in data)
             {
-                Decimal? mAmount = (L.TotalAmount);
+                total += L.TotalAmount ?? 0;
             }
+            return total;
         }
     }
 }

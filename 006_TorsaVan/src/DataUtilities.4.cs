@@ -51,9 +51,9 @@ namespace TorsaVan
             
         }
 
-        public PayInformation getPayinformation(string cmpId, long EmpID)
+        public Payinfo getPayinformation(string cmpId, long EmpID)
         {
-            PayInformation Payup = new PayInformation();
+            Payinfo Payup = new Payinfo();
             return Payup;
         }
 

@@ -9,7 +9,7 @@ namespace TorsaVan
     /// Reads company data for the forms layer: one subfolder of the data path per company, and each
     /// company's own database is opened through the path that PublicVariables resolves for its id.
     /// </summary>
-    class DataUtilities
+    partial class DataUtilities
     {
         public List<string> getBusinessIDs()
         {

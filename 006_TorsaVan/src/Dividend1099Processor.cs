@@ -10,13 +10,13 @@ namespace TorsaVan
     /// </summary>
     class Dividend1099Processor
     {
-        public Dividend1099Data data = new Dividend1099Data();
-        public Form1099GenericData genData = new Form1099GenericData();
+        public DivFormData data = new DivFormData();
+        public GenericFormData genData = new GenericFormData();
         public List<Form1099StateEntry> state_list = new List<Form1099StateEntry>();
         WELSANOR.MainSecurityManager amdDal = new WELSANOR.MainSecurityManager();
         PublicVariables pb = new PublicVariables();
         DataUtilities dU = new DataUtilities();
-        Form1099Validator validator = new Form1099Validator();
+        FormValidator validator = new FormValidator();
         /// <summary>
         /// Loads the company's dividend forms for the tax year through DataUtilities, filtered by
         /// the "DIV" form type.
@@ -34,9 +34,9 @@ namespace TorsaVan
         /// errorlist is handed to every call, so whatever the validator records builds up across
         /// fields and forms.
         /// </summary>
-        public Dividend1099Data Process1099DIVDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)
+        public DivFormData Process1099DIVDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)
         {
-            Dividend1099Data _1099DivDetGrp = new Dividend1099Data();
+            DivFormData _1099DivDetGrp = new DivFormData();
             // Only an exact uppercase "X" sets the indicator; any other value, including lowercase
             // or blank, gives "0".
             if (current1099.Field23 == "X") //FATCA filing ind
@@ -113,10 +113,10 @@ namespace TorsaVan
         /// builds a group from a single form, this sets no state list and ignores the
         /// incorrect-filing flags.
         /// </summary>
-        public Dividend1099Data ProcessDIVTotalGrp(List<Main1099> _1099DIVlist)
+        public DivFormData ProcessDIVTotalGrp(List<Main1099> _1099DIVlist)
         {
             // This local hides the public field of the same name, so the field is left untouched.
-            Dividend1099Data data = new Dividend1099Data();
+            DivFormData data = new DivFormData();
             // Every total here uses TryParse, not Get1099AmountValue, so blank, null or unparsable
             // text adds 0 and records nothing in an error list. TryParse uses the current culture.
             // The decimal sum keeps the widest scale it meets: "10.50" plus "2" gives "12.50". An
@@ -145,9 +145,9 @@ namespace TorsaVan
         /// Totals for one state across the given forms. The count and all amounts are returned as
         /// text.
         /// </summary>
-        public DividendStateTotals Process1099DIVTotalState(List<Main1099> _1099List, string state)
+        public DivFormData Process1099DIVTotalState(List<Main1099> _1099List, string state)
         {
-            DividendStateTotals data = new DividendStateTotals();
+            DivFormData data = new DivFormData();
             // A form matches if either state slot holds this exact code. The comparison is
             // case-sensitive, and a form counts once even when both slots match. The form count
             // and every amount below except state withholding use the whole form. A form with
@@ -184,7 +184,7 @@ namespace TorsaVan
         }
 
         /*Incorrect Entry*/
-        public Main1099 Process1099DivCorrectedEntry(string companyID, string taxYr, CorrectedFileGrid selectedFile)
+        public Main1099 Process1099DivCorrectedEntry(string companyID, string taxYr, CorrectedEntryGrid selectedFile)
         {
             // The corrected entry is looked up by vendor id from the selected file row, together
             // with the company, tax year and the "DIV" form type.
@@ -197,9 +197,9 @@ namespace TorsaVan
         /// amounts are zero. Otherwise the form's own amounts go through Get1099AmountValue. Up to
         /// two state groups follow the form's state slots.
         /// </summary>
-        public Dividend1099Data Process1099DivTotalGrp(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
+        public DivFormData Process1099DivTotalGrp(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
         {
-            Dividend1099Data _1099DivTotGrp = new Dividend1099Data();
+            DivFormData _1099DivTotGrp = new DivFormData();
 
             // Either flag makes every amount "0.00" whatever the form holds, and no validator call
             // runs on this path, so errorlist gets nothing. The state codes are still copied so
@@ -227,9 +227,9 @@ namespace TorsaVan
                 _1099DivTotGrp.e1099DIV_TotalPrivateActivityBondIntDivAmt = "0.00"; //trans24
                 if (current1099.Field17 != "") //staABB1
                 {
-                    _1099DivTotGrp.e1099DIVTotalStateList = new List<DividendStateTotals>();
-                    DividendStateTotals Total_IV_State_Grp = new DividendStateTotals();
-                    Total_IV_State_Grp = new DividendStateTotals();
+                    _1099DivTotGrp.e1099DIVTotalStateList = new List<DivFormData>();
+                    DivFormData Total_IV_State_Grp = new DivFormData();
+                    Total_IV_State_Grp = new DivFormData();
                     Total_IV_State_Grp.e1099DIV_StateTotalStateAbbreviationCd = current1099.Field17;
                     // This per-form group always reports "0" for the state form count, on both
                     // paths. Real counts come only from Process1099DIVTotalState.
@@ -241,10 +241,10 @@ namespace TorsaVan
                 {
                     if (current1099.Field17 == "")
                     {
-                        _1099DivTotGrp.e1099DIVTotalStateList = new List<DividendStateTotals>();
+                        _1099DivTotGrp.e1099DIVTotalStateList = new List<DivFormData>();
                     }
-                    DividendStateTotals Total_IV_State_Grp = new DividendStateTotals();
-                    Total_IV_State_Grp = new DividendStateTotals();
+                    DivFormData Total_IV_State_Grp = new DivFormData();
+                    Total_IV_State_Grp = new DivFormData();
                     Total_IV_State_Grp.e1099DIV_StateTotalStateAbbreviationCd = current1099.Field20;
                     Total_IV_State_Grp.e1099DIV_StateTotalTotalReportedRcpntFormCnt = "0"; //trans1
                     Total_IV_State_Grp.e1099DIV_StateTotalStateTaxWithheldAmt = "0.00"; //trans22
@@ -274,9 +274,9 @@ namespace TorsaVan
                 // slot then appends to this same list.
                 if (current1099.Field17 != "") //staabb1
                 {
-                    _1099DivTotGrp.e1099DIVTotalStateList = new List<DividendStateTotals>();
-                    DividendStateTotals Total_IV_State_Grp = new DividendStateTotals();
-                    Total_IV_State_Grp = new DividendStateTotals();
+                    _1099DivTotGrp.e1099DIVTotalStateList = new List<DivFormData>();
+                    DivFormData Total_IV_State_Grp = new DivFormData();
+                    Total_IV_State_Grp = new DivFormData();
                     Total_IV_State_Grp.e1099DIV_StateTotalStateAbbreviationCd = current1099.Field17;
                     Total_IV_State_Grp.e1099DIV_StateTotalTotalReportedRcpntFormCnt = "0"; //trans1
                     Total_IV_State_Grp.e1099DIV_StateTotalStateTaxWithheldAmt = validator.Get1099AmountValue(current1099.Field19, companyID, ref errorlist);
@@ -288,10 +288,10 @@ namespace TorsaVan
                     // empty, keeping the first-slot state first.
                     if (current1099.Field17 == "")
                     {
-                        _1099DivTotGrp.e1099DIVTotalStateList = new List<DividendStateTotals>();
+                        _1099DivTotGrp.e1099DIVTotalStateList = new List<DivFormData>();
                     }
-                    DividendStateTotals Total_IV_State_Grp = new DividendStateTotals();
-                    Total_IV_State_Grp = new DividendStateTotals();
+                    DivFormData Total_IV_State_Grp = new DivFormData();
+                    Total_IV_State_Grp = new DivFormData();
                     Total_IV_State_Grp.e1099DIV_StateTotalStateAbbreviationCd = current1099.Field20;
                     Total_IV_State_Grp.e1099DIV_StateTotalTotalReportedRcpntFormCnt = "0"; //trans1
                     Total_IV_State_Grp.e1099DIV_StateTotalStateTaxWithheldAmt = validator.Get1099AmountValue(current1099.Field22, companyID, ref errorlist);
@@ -306,9 +306,9 @@ namespace TorsaVan
         /// Detail group for one form, honouring the incorrect-filing flags. The normal path matches
         /// the other overload, except that state tax withheld also goes through Get1099AmountValue.
         /// </summary>
-        public Dividend1099Data Process1099DIVDetails(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
+        public DivFormData Process1099DIVDetails(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
         {
-            Dividend1099Data _1099DivDetGrp = new Dividend1099Data();
+            DivFormData _1099DivDetGrp = new DivFormData();
             // For either incorrect-filing flag, both indicators are forced to "0" and all amounts,
             // including state tax withheld, become "0.00". State codes and state id numbers are
             // still copied. The foreign country code is not set on this path.

@@ -1,9 +1,6 @@
 using System;
 using System.Data.SqlClient;
 using System.Windows.Forms;
-using torsaVanProcess;
-using rsdlib;
-using C1.C1Zip;
 
 
 namespace TorsaVan

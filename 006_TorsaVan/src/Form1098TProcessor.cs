@@ -1,5 +1,4 @@
 using WELSANOR;
-using C1.C1Zip;
 using System.Collections.Generic;
 using System.Data;
 using System.Data.Linq;
@@ -15,22 +14,22 @@ namespace TorsaVan
     /// </summary>
     class Form1098TProcessor
     {
-        public Form1099GenericData genData;
-        public List<Form1099StateData> state_list;
+        public GenericFormData genData;
+        public List<Form1099StateEntry> state_list;
 
         WELSANOR.MainSecurityManager amdDal;
         PublicVariables pb;
         DataUtilities dU;
-        Form1099Validator validator;
+        FormValidator validator;
 
         public Form1098TProcessor()
         {
-            genData = new Form1099GenericData();
-            state_list = new List<Form1099StateData>();
+            genData = new GenericFormData();
+            state_list = new List<Form1099StateEntry>();
             amdDal = new WELSANOR.MainSecurityManager();
             pb = new PublicVariables();
             dU = new DataUtilities();
-            validator = new Form1099Validator();
+            validator = new FormValidator();
         }
 
         //get 1098T

@@ -1,5 +1,4 @@
 using WELSANOR;
-using C1.C1Zip;
 using System;
 using System.Collections.Generic;
 using System.Data.Linq;
@@ -14,23 +13,23 @@ namespace TorsaVan
     class Form1099AProcessor
     {
         public Form1099AData data;
-        public Form1099GenericData genData;
-        public List<Form1099StateData> state_list;
+        public GenericFormData genData;
+        public List<Form1099StateEntry> state_list;
 
         WELSANOR.MainSecurityManager amdDal;
         PublicVariables pb;
         DataUtilities dU;
-        Form1099Validator validator;
+        FormValidator validator;
 
         public Form1099AProcessor()
         {
             data = new Form1099AData();
-            genData = new Form1099GenericData();
-            state_list = new List<Form1099StateData>();
+            genData = new GenericFormData();
+            state_list = new List<Form1099StateEntry>();
             amdDal = new WELSANOR.MainSecurityManager();
             pb = new PublicVariables();
             dU = new DataUtilities();
-            validator = new Form1099Validator();
+            validator = new FormValidator();
         }
 
         //process 1099A

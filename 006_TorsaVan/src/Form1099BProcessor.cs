@@ -1,6 +1,4 @@
 using WELSANOR;
-using OblaLor.MyAuth;
-using AlnoNix.My;
 using System;
 using System.Collections.Generic;
 using System.Data;
@@ -17,12 +15,12 @@ namespace TorsaVan
     class Form1099BProcessor
     {
         public Form1099BData data;
-        public Form1099GenericData genData;
+        public GenericFormData genData;
         public List<Form1099StateEntry> state_list;
         WELSANOR.MainSecurityManager amdDal;
         PublicVariables pb;
         DataUtilities dU;
-        Form1099Validator validator;
+        FormValidator validator;
        /// <summary>
        /// Returns the company's records of form type "1099-B" for the tax year as the data layer
        /// gives them. Nothing is filtered or checked here.
@@ -121,9 +119,9 @@ namespace TorsaVan
         /// 15.00 to state withholding but counts as one form.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public Form1099BStateTotals Process1099BTotalStateGrp(List<Main1099> _1099List, string state)
+        public _1099BStateData Process1099BTotalStateGrp(List<Main1099> _1099List, string state)
         {
-            Form1099BStateTotals _1099ba_total_state = new Form1099BStateTotals();
+            _1099BStateData _1099ba_total_state = new _1099BStateData();
             // An empty state argument matches records whose slot is blank.
             List<Main1099> myList = _1099List.Where(i => i.Field24 == state || i.Field27 == state).ToList();
             //list00 fed tax wthd
@@ -433,7 +431,7 @@ namespace TorsaVan
         //=================correct1099=======================
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public Main1099 Process1099BCorrectedEntry(string companyID, string taxYr, CorrectedFileGrid selectedFile)
+        public Main1099 Process1099BCorrectedEntry(string companyID, string taxYr, CorrectedEntryGrid selectedFile)
         {
             // Looks up the entry to correct by company, tax year and the vendor of the selected
             // grid row, for form type "1099-B".
@@ -469,8 +467,8 @@ namespace TorsaVan
                 // filled first.
                 if (correctEntry.Field24 != "") //fill state list 1
                 {
-                    _1099b_Total_corrected.e1099B_TotalStateList = new List<Form1099BStateTotals>();
-                    Form1099BStateTotals _1099BTStck_state = new Form1099BStateTotals();
+                    _1099b_Total_corrected.e1099B_TotalStateList = new List<_1099BStateData>();
+                    _1099BStateData _1099BTStck_state = new _1099BStateData();
                     _1099BTStck_state.e1099B_StateTotalStateAbbreviationCd = correctEntry.Field24;
                     _1099BTStck_state.e1099B_StateTotalTotalReportedRcpntFormCnt = "0";
                     _1099BTStck_state.e1099B_StateTotalFederalIncomeTaxWithheldAmt = "0.00";
@@ -480,8 +478,8 @@ namespace TorsaVan
                 if (correctEntry.Field27 != "") //fill state list 2
                 {
                     if (correctEntry.Field24 == "")
-                        _1099b_Total_corrected.e1099B_TotalStateList = new List<Form1099BStateTotals>();
-                    Form1099BStateTotals _1099BTStck_state = new Form1099BStateTotals();
+                        _1099b_Total_corrected.e1099B_TotalStateList = new List<_1099BStateData>();
+                    _1099BStateData _1099BTStck_state = new _1099BStateData();
                     _1099BTStck_state.e1099B_StateTotalStateAbbreviationCd = correctEntry.Field27;
                     _1099BTStck_state.e1099B_StateTotalTotalReportedRcpntFormCnt = "0";
                     _1099BTStck_state.e1099B_StateTotalFederalIncomeTaxWithheldAmt = "0.00";
@@ -507,8 +505,8 @@ namespace TorsaVan
                 // withholding come from the entry.
                 if (correctEntry.Field24 != "") //fill state list 1
                 {
-                    _1099b_Total_corrected.e1099B_TotalStateList = new List<Form1099BStateTotals>();
-                    Form1099BStateTotals _1099BTStck_state = new Form1099BStateTotals();
+                    _1099b_Total_corrected.e1099B_TotalStateList = new List<_1099BStateData>();
+                    _1099BStateData _1099BTStck_state = new _1099BStateData();
                     _1099BTStck_state.e1099B_StateTotalStateAbbreviationCd = correctEntry.Field24;
                     _1099BTStck_state.e1099B_StateTotalTotalReportedRcpntFormCnt = "0";
                     _1099BTStck_state.e1099B_StateTotalStateTaxWithheldAmt = validator.Get1099AmountValue(correctEntry.Field26, companyID, ref errorlist);
@@ -517,8 +515,8 @@ namespace TorsaVan
                 if (correctEntry.Field27 != "") //fill state list 2
                 {
                     if (correctEntry.Field24 == "")
-                        _1099b_Total_corrected.e1099B_TotalStateList = new List<Form1099BStateTotals>();
-                    Form1099BStateTotals _1099BTStck_state = new Form1099BStateTotals();
+                        _1099b_Total_corrected.e1099B_TotalStateList = new List<_1099BStateData>();
+                    _1099BStateData _1099BTStck_state = new _1099BStateData();
                     _1099BTStck_state.e1099B_StateTotalStateAbbreviationCd = correctEntry.Field27;
                     _1099BTStck_state.e1099B_StateTotalTotalReportedRcpntFormCnt = "0";
                     _1099BTStck_state.e1099B_StateTotalStateTaxWithheldAmt = validator.Get1099AmountValue(correctEntry.Field29, companyID, ref errorlist);
@@ -841,12 +839,12 @@ namespace TorsaVan
         public Form1099BProcessor()
         {
             data = new Form1099BData();
-            genData = new Form1099GenericData();
+            genData = new GenericFormData();
             state_list = new List<Form1099StateEntry>();
             amdDal = new WELSANOR.MainSecurityManager();
             pb = new PublicVariables();
             dU = new DataUtilities();
-            validator = new Form1099Validator();
+            validator = new FormValidator();
         }
 
     }

@@ -1,3 +1,5 @@
+using System.Collections.Generic;
+
 namespace TorsaVan
 {
     /// <summary>
@@ -6,6 +8,8 @@ namespace TorsaVan
     /// </summary>
     class Form1099IntRecord
     {
+        public List<Form1099StateEntry> e1099INT_DetailState;
+        public List<Form1099IntRecord> e1099INT_TotalState;
         //GRP Level Data 
         public string e1099INT_TotalInterestIncomeAmt;
         /// <summary>

@@ -3,7 +3,6 @@ using System.Linq;
 using System.Xml.Xsl;
 using System.Xml.Schema;
 using WELSANOR;
-using C1.C1Zip;
 namespace TorsaVan
 {
     /// <summary>
@@ -14,12 +13,12 @@ namespace TorsaVan
     internal class Form1099KProcessor
     {
         #region Instances
-        public Form1099GenericData genData;
+        public GenericFormData genData;
         public List<Form1099StateEntry> state_list;
         private MainSecurityManager amdDal;
         private PublicVariables pb;
         private DataUtilities dU;
-        private Form1099Validator validator;
+        private FormValidator validator;
         #endregion
         #region Methods
         /// <summary>
@@ -28,12 +27,12 @@ namespace TorsaVan
         /// </summary>
         public Form1099KProcessor()
         {
-            genData = new Form1099GenericData();
+            genData = new GenericFormData();
             state_list = new List<Form1099StateEntry>();
             amdDal = new MainSecurityManager();
             pb = new PublicVariables();
             dU = new DataUtilities();
-            validator = new Form1099Validator();
+            validator = new FormValidator();
         }
         /// <summary>
         /// Returns the stored "1099K" records for one company and tax year, in the order

@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
-using AMEEPackagingServices;
 
 namespace TorsaVan
 {
@@ -17,7 +16,7 @@ namespace TorsaVan
 
 
         public _1099MISCdata data = new _1099MISCdata();
-        public Form1099GenericData genData = new Form1099GenericData();
+        public GenericFormData genData = new GenericFormData();
         public List<Form1099StateEntry> state_list = new List<Form1099StateEntry>();
         WELSANOR.MainSecurityManager amdDal = new WELSANOR.MainSecurityManager();
         PublicVariables pb = new PublicVariables();
@@ -25,7 +24,7 @@ namespace TorsaVan
         Vendor vd = new Vendor();
         AddressInfo ad = new AddressInfo();
         EmployeeInfo emp = new EmployeeInfo();
-        Form1099Validator validator = new Form1099Validator();
+        FormValidator validator = new FormValidator();
         ErrorUtilities err = new ErrorUtilities();
 
         /// <summary>
@@ -209,7 +208,7 @@ namespace TorsaVan
         /// Fetches the previously filed 1099-MISC for the vendor of the selected grid row, in the
         /// given company and tax year.
         /// </summary>
-        public Main1099 Process1099MISCCorrectedEntry(string companyID, string taxYr, CorrectedFileGrid selectedFile)
+        public Main1099 Process1099MISCCorrectedEntry(string companyID, string taxYr, CorrectedEntryGrid selectedFile)
         {
             Main1099 corrected1099Main = dU.getCorrectedEntry(companyID, taxYr, selectedFile.idVendor, "1099-MISC");
 

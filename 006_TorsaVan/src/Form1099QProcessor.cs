@@ -11,23 +11,23 @@ namespace TorsaVan
     internal class Form1099QProcessor
     {
         public Form1099QData data;
-        public Form1099GenericData genData;
+        public GenericFormData genData;
 
-        public List<Form1099StateData> state_list;
+        public List<Form1099StateEntry> state_list;
         private MainSecurityManager amdDal;
         private PublicVariables pb;
         private DataUtilities dU;
-        private Form1099Validator validator;
+        private FormValidator validator;
 
         public Form1099QProcessor()
         {
             data = new Form1099QData();
-            genData = new Form1099GenericData();
-            state_list = new List<Form1099StateData>();
+            genData = new GenericFormData();
+            state_list = new List<Form1099StateEntry>();
             amdDal = new MainSecurityManager();
             pb = new PublicVariables();
             dU = new DataUtilities();
-            validator = new Form1099Validator();
+            validator = new FormValidator();
         }
 
         /// <summary>

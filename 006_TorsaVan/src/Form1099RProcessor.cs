@@ -6,13 +6,13 @@ namespace TorsaVan
 {
     class Form1099RProcessor
     {
-        public Form1099QRecord data = new Form1099QRecord();
-        public Form1099GenericData genData = new Form1099GenericData();
+        public Form1099QData data = new Form1099QData();
+        public GenericFormData genData = new GenericFormData();
         public List<Form1099StateEntry> state_list = new List<Form1099StateEntry>();
         private WELSANOR.MainSecurityManager amdDal = new WELSANOR.MainSecurityManager();
         private PublicVariables pb = new PublicVariables();
         private DataUtilities dU = new DataUtilities();
-        private Form1099Validator validator = new Form1099Validator();
+        private FormValidator validator = new FormValidator();
 
         /// <summary>
         /// Only the start of the input is tested: an optional minus sign followed by a digit

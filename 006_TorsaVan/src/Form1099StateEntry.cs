@@ -17,5 +17,13 @@ namespace TorsaVan
         public string DetailStateLocalStateAbbreviationCd;
         public string DetailStateLocalStateDistributionAmt;
         public string DetailStateSpecialDataEntriesTxt;
+        public string DetailStateLocalTaxWithheldAmt1;
+        public string DetailStateLocalIncomeAmt1;
+        public string DetailStateLocalName1;
+        public string DetailStateLocalStateDistributionAmt1;
+        public string DetailStateLocalTaxWithheldAmt2;
+        public string DetailStateLocalIncomeAmt2;
+        public string DetailStateLocalName2;
+        public string DetailStateLocalStateDistributionAmt2;
     }
 }

@@ -15,14 +15,14 @@ namespace TorsaVan
         public Form1099AData data1099A;
         public _1099Bdata data1099B;
         public _1099Cdata data1099C;
-        public _1099DIVdata data1099DIV;
-        public _1099INTdata data1099INT;
+        public DivFormData data1099DIV;
+        public Form1099IntRecord data1099INT;
         public _1099MISCdata data1099MISC;
         public _1099NECdata data1099NEC;
         public _1099OIDdata data1099OID;
         public _1099PATRdata data1099PATR;
         public Form1099QData data1099Q;
-        public _1099Rdata data1099R;
+        public Form1099RRecord data1099R;
         public Form1099SData data1099S;
         public Form1099SAData data1099SA;
 
@@ -48,12 +48,12 @@ namespace TorsaVan
         public decimal total16 = 0;
 
         #region 1099 MISC Total Fields
-        public void Process1099MISCTotal(String TaxYear, String CompId, List<_1099MISC> list_1099, String state1 = "", String state2 = "")
+        public void Process1099MISCTotal(String TaxYear, String CompId, List<Form1099Misc> list_1099, String state1 = "", String state2 = "")
         {
             // This reset must come first, or a second call would add onto the sums from an earlier
             // call or another form type.
             InitTotals();
-            foreach (_1099MISC data in list_1099)
+            foreach (Form1099Misc data in list_1099)
             {
                 // Convert.ToDecimal turns a null string into 0. An empty or non-numeric string
                 // throws FormatException and stops the whole total. Parsing follows the current
@@ -122,14 +122,14 @@ namespace TorsaVan
             data1099A = new Form1099AData();
             data1099B = new _1099Bdata();
             data1099C = new _1099Cdata();
-            data1099DIV = new _1099DIVdata();
-            data1099INT = new _1099INTdata();
+            data1099DIV = new DivFormData();
+            data1099INT = new Form1099IntRecord();
             data1099MISC = new _1099MISCdata();
             data1099NEC = new _1099NECdata();
             data1099OID = new _1099OIDdata();
             data1099PATR = new _1099PATRdata();
             data1099Q = new Form1099QData();
-            data1099R = new _1099Rdata();
+            data1099R = new Form1099RRecord();
             data1099S = new Form1099SData();
             data1099SA = new Form1099SAData();
         }

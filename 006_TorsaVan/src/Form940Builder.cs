@@ -95,13 +95,13 @@ namespace TorsaVan
 		/// Returns one entry per company ID in the given order, with duplicates repeated. An empty
 		/// list gives an empty result. The shared documentCount field is reset by each call.
 		/// </summary>
-		public List<_940data> createXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, Preparer PreparerInfo)
+		public List<Form940Data> createXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, PreparerInfo PreparerInfo)
 		{
 
 			strTaxYear = strYear;
 			documentCount = 0;
-			_940data data = new _940data();
-			List<_940data> datalist = new List<_940data>();
+			Form940Data data = new Form940Data();
+			List<Form940Data> datalist = new List<Form940Data>();
 
 			// Any value other than "01", "02" or "03", including empty, is treated as the fourth
 			// quarter.
@@ -150,9 +150,9 @@ namespace TorsaVan
 		/// </summary>
 		/// <param name="strCompId">companyId</param>
 		/// <returns>_940 data structure</returns>
-		private _940data createEmployerFile(string strCompId, Preparer pr)
+		private Form940Data createEmployerFile(string strCompId, PreparerInfo pr)
 		{
-			_940data data = new _940data();
+			Form940Data data = new Form940Data();
 			DateUtilities du = new DateUtilities();
 			StringUtilities TextHelper = new StringUtilities();
 			DataUtilities du1 = new DataUtilities();

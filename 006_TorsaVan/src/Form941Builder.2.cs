@@ -24,7 +24,7 @@ namespace TorsaVan
         /// Returns the records in the same order as lstEmpList. An empty list gives an empty
         /// result. strTransmitterID is accepted but not read here.
         /// </summary>
-        public List<Form941Data> createXML (string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, Preparer pr)
+        public List<Form941Data> createXML (string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, PreparerInfo pr)
         {
 
             // The incoming quarter number is remapped before use: "3" becomes "1", "4" becomes
@@ -71,7 +71,7 @@ namespace TorsaVan
         /// company and returns a filled record. Numeric fields are written as two-decimal strings,
         /// for example "1234.5" becomes "1234.50". Blank source values become "0.00".
         /// </summary>
-        private Form941Data createEmployerFile(string strCompId, Preparer pr)
+        private Form941Data createEmployerFile(string strCompId, PreparerInfo pr)
         {
             
             Form941Data data = new Form941Data();

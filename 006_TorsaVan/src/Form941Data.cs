@@ -1,5 +1,4 @@
 using System.Collections.Generic;
-using TorsaVan.Includes;
 
 namespace TorsaVan
 {

@@ -27,7 +27,7 @@ namespace TorsaVan
         /// accepted but not used here. Only the year is kept, in strTaxYear, because
         /// createEmployerFile reads it to locate each company's saved return.
         /// </summary>
-        public List<Form943Data> createXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList,Preparer pr, ref List<_943ScheduleA> scheduleAdataList)
+        public List<Form943Data> createXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList,PreparerInfo pr, ref List<_943ScheduleA> scheduleAdataList)
         {
 
             global::System.Collections.Generic.List<Form943Data> datalist;
@@ -60,7 +60,7 @@ namespace TorsaVan
         /// Any field the saved file lacks falls back to an empty string or a default amount, so the
         /// saved file is not required to exist.
         /// </summary>
-        private Form943Data createEmployerFile(string strCompId, Preparer pr)
+        private Form943Data createEmployerFile(string strCompId, PreparerInfo pr)
         {
             Form943Data _945File = new Form943Data();
             // The date, calculation and second XML helper objects are created but never used in

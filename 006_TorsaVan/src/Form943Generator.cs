@@ -22,7 +22,7 @@ namespace TorsaVan
         /// traces.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public List<Form943Data> createXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, Preparer pr, ref List<_943ScheduleA> scheduleAdataList)
+        public List<Form943Data> createXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, PreparerInfo pr, ref List<_943ScheduleA> scheduleAdataList)
         {
             // The batch carries the generator, the preparer and the result list into the ForEach
             // delegate. The same Preparer is used for every company.
@@ -49,7 +49,7 @@ namespace TorsaVan
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        private Form943Data createEmployerFile(string strCompId, Preparer pr)
+        private Form943Data createEmployerFile(string strCompId, PreparerInfo pr)
         {
             Form943Data formData = new Form943Data();
             StringUtilities stringUtilities = new StringUtilities();
@@ -751,7 +751,7 @@ namespace TorsaVan
         {
             public Form943Generator Owner;
             public Form943Data data;
-            public Preparer PreparerInfo;
+            public PreparerInfo PreparerInfo;
             public List<Form943Data> datalist;
 
             internal void ProcessEmployee(string emp)

@@ -372,5 +372,40 @@ namespace TorsaVan
             string[] places = input.Split(delimiters, StringSplitOptions.RemoveEmptyEntries);             
             return places;
         }
+
+        /// <summary>
+        /// The amount in a box, 0 when the box is empty or holds no number.
+        /// </summary>
+        public decimal ToDec(string input)
+        {
+            decimal amount;
+            return decimal.TryParse(input, out amount) ? amount : 0;
+        }
+
+        /// <summary>
+        /// True when the text is a phone number: ten digits, with or without "(", ")", "-", "." and
+        /// spaces around them.
+        /// </summary>
+        public bool checkPhoneNm(string input)
+        {
+            string digits = Regex.Replace(input ?? "", @"[\s().-]", "");
+            return digits.Length == 10 && digits.All(char.IsDigit);
+        }
+
+        /// <summary>
+        /// Groups the recipients by the state of their address: one entry a state, keyed by the state
+        /// code, holding the recipient ids. Null when none of them has a state.
+        /// </summary>
+        public List<Dictionary<string, List<long>>> getStateList(string companyID, List<long> recipientIds)
+        {
+            DataUtilities data = new DataUtilities();
+            var byState = recipientIds.Distinct()
+                .Select(id => new { id, state = data.getAdrressInfo(data.getVendorInfo(companyID, id).idAddressInfo, companyID).state })
+                .Where(r => !string.IsNullOrEmpty(r.state))
+                .GroupBy(r => r.state)
+                .Select(g => new Dictionary<string, List<long>> { { g.Key, g.Select(r => r.id).ToList() } })
+                .ToList();
+            return byState.Count > 0 ? byState : null;
+        }
     }
 }

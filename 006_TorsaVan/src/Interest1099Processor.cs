@@ -10,13 +10,13 @@ namespace TorsaVan
     /// </summary>
     class Interest1099Processor
     {
-        public Int1099Data data;
-        public Form1099GenericData genData;
+        public Form1099IntRecord data;
+        public GenericFormData genData;
         public List<Form1099StateEntry> state_list;
         private WELSANOR.MainSecurityManager amdDal;
         private PublicVariables pb;
         private DataUtilities dU;
-        private Form1099Validator validator;
+        private FormValidator validator;
 
         /// <summary>
         /// Loads every 1099INT form for the company and tax year. The list created first is
@@ -32,9 +32,9 @@ namespace TorsaVan
         }
 
         /*1099INT*/
-        public Int1099Data Process1099INTTotalGrp(List<Main1099> current1099)
+        public Form1099IntRecord Process1099INTTotalGrp(List<Main1099> current1099)
         {
-            Int1099Data _1099INTtotalData = new Int1099Data();
+            Form1099IntRecord _1099INTtotalData = new Form1099IntRecord();
 
             
             // Each total treats an empty, null or unparsable field as zero without reporting an
@@ -63,9 +63,9 @@ namespace TorsaVan
         /// Totals the forms for one state code. state is compared with both state slots, Field16
         /// and Field19. An empty list gives a count of "0" and "0.00" for every amount.
         /// </summary>
-        public _1099INTStateData Process1099INTStateTotal(List<Main1099> _1099INTList, string state)
+        public Form1099IntRecord Process1099INTStateTotal(List<Main1099> _1099INTList, string state)
         {
-            _1099INTStateData _1099INTStateTotalData = new _1099INTStateData();
+            Form1099IntRecord _1099INTStateTotalData = new Form1099IntRecord();
 
             // A form is kept once if either state slot matches, even when both slots hold the same
             // code. Its federal amounts below therefore count toward every state it names. For
@@ -104,9 +104,9 @@ namespace TorsaVan
         /// receives errorlist by reference and the company id. Indicator and text fields are copied
         /// or mapped directly.
         /// </summary>
-        public Int1099Data Process1099INTDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)
+        public Form1099IntRecord Process1099INTDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)
         {
-            Int1099Data _1099INTdetailData = new Int1099Data();
+            Form1099IntRecord _1099INTdetailData = new Form1099IntRecord();
 
             // Field-to-amount mapping matches the totals: Field3 to Field8, then Field10 to
             // Field13, Field23, and Field14. Field9 is the country code, not an amount.
@@ -198,7 +198,7 @@ namespace TorsaVan
             return _1099INTdetailData;
         }
 
-        public Main1099 Process1099INTCorrectedEntry(string companyID, string taxYr, CorrectedFileGrid selectedFile)
+        public Main1099 Process1099INTCorrectedEntry(string companyID, string taxYr, CorrectedEntryGrid selectedFile)
         {
             // The corrected form is looked up by the vendor id of the selected grid row, together
             // with company, tax year and form type.
@@ -212,9 +212,9 @@ namespace TorsaVan
         /// without the "N2" formatting used for batch totals. The state codes are kept, so the
         /// zeroed state records still identify their states.
         /// </summary>
-        public Int1099Data Process1099INTTotalGrp(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
+        public Form1099IntRecord Process1099INTTotalGrp(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
         {
-           Int1099Data _1099INTDetailsData = new Int1099Data();
+           Form1099IntRecord _1099INTDetailsData = new Form1099IntRecord();
  
             // Either flag zeroes everything, and this branch calls no validator, so errorlist is
             // left untouched.
@@ -234,8 +234,8 @@ namespace TorsaVan
                 _1099INTDetailsData.e1099INT_TotalTaxExemptBondPremiumAmt = "0";
                 if (current1099.Field16 != "")
                 {
-                    _1099INTDetailsData.e1099INT_TotalState = new List<_1099INTStateData>();
-                    _1099INTStateData _1099StateTotalData = new _1099INTStateData();
+                    _1099INTDetailsData.e1099INT_TotalState = new List<Form1099IntRecord>();
+                    Form1099IntRecord _1099StateTotalData = new Form1099IntRecord();
                     _1099StateTotalData.e1099INT_StateTotalStateAbbreviationCd = current1099.Field16;
                     _1099StateTotalData.e1099INT_StateTotalTotalReportedRcpntFormCnt = "0";
                     _1099StateTotalData.e1099INT_StateTotalStateTaxWithheldAmt = "0";
@@ -247,9 +247,9 @@ namespace TorsaVan
                     // Otherwise this entry is appended after it.
                     if (current1099.Field16 == "")
                     {
-                        _1099INTDetailsData.e1099INT_TotalState = new List<_1099INTStateData>();
+                        _1099INTDetailsData.e1099INT_TotalState = new List<Form1099IntRecord>();
                     }
-                    _1099INTStateData _1099StateTotalData = new _1099INTStateData();
+                    Form1099IntRecord _1099StateTotalData = new Form1099IntRecord();
                     _1099StateTotalData.e1099INT_StateTotalStateAbbreviationCd = current1099.Field19;
                     _1099StateTotalData.e1099INT_StateTotalTotalReportedRcpntFormCnt = "0";
                     _1099StateTotalData.e1099INT_StateTotalStateTaxWithheldAmt = "0";
@@ -277,8 +277,8 @@ namespace TorsaVan
 
                 if (current1099.Field16 != "")
                 {
-                    _1099INTDetailsData.e1099INT_TotalState = new List<_1099INTStateData>();
-                    _1099INTStateData _1099StateTotalData = new _1099INTStateData();
+                    _1099INTDetailsData.e1099INT_TotalState = new List<Form1099IntRecord>();
+                    Form1099IntRecord _1099StateTotalData = new Form1099IntRecord();
                     _1099StateTotalData.e1099INT_StateTotalStateAbbreviationCd = current1099.Field16;
                     // The count is "1" because this record totals one form, not a filtered batch.
                     _1099StateTotalData.e1099INT_StateTotalTotalReportedRcpntFormCnt = "1";
@@ -289,10 +289,10 @@ namespace TorsaVan
                 {
                     if (current1099.Field16 == "")
                     {
-                        _1099INTDetailsData.e1099INT_TotalState = new List<_1099INTStateData>();
+                        _1099INTDetailsData.e1099INT_TotalState = new List<Form1099IntRecord>();
                     }
 
-                    _1099INTStateData _1099StateTotalData = new _1099INTStateData();
+                    Form1099IntRecord _1099StateTotalData = new Form1099IntRecord();
                     _1099StateTotalData.e1099INT_StateTotalStateAbbreviationCd = current1099.Field19;
                     _1099StateTotalData.e1099INT_StateTotalTotalReportedRcpntFormCnt = "1";
                     _1099StateTotalData.e1099INT_StateTotalStateTaxWithheldAmt = validator.Get1099AmountValue(current1099.Field21, companyID, ref errorlist);
@@ -309,9 +309,9 @@ namespace TorsaVan
         /// ID numbers are kept, so the record still identifies the same payee and states. Unlike
         /// the three-argument overload, it never copies Field15.
         /// </summary>
-        public Int1099Data Process1099INTDetails(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
+        public Form1099IntRecord Process1099INTDetails(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
         {
-            Int1099Data _1099INTDetailsData = new Int1099Data();
+            Form1099IntRecord _1099INTDetailsData = new Form1099IntRecord();
 
             if (incorrectFormFiled == true || incorrectFrmtoRcpnt == true)
             {
@@ -443,13 +443,13 @@ namespace TorsaVan
         /// </summary>
         public Interest1099Processor()
         {
-            data = new Int1099Data();
-            genData = new Form1099GenericData();
+            data = new Form1099IntRecord();
+            genData = new GenericFormData();
             state_list = new List<Form1099StateEntry>();
             amdDal = new WELSANOR.MainSecurityManager();
             pb = new PublicVariables();
             dU = new DataUtilities();
-            validator = new Form1099Validator();
+            validator = new FormValidator();
         }
     }
 }

@@ -29,5 +29,6 @@ namespace TorsaVan
         public string IssuerPhoneNum;
         public string CFSFElectionInd;
         public string PATR_creditCd;
+        public string EIN;
     }
 }

@@ -16,14 +16,14 @@ namespace TorsaVan
         string tax_Year = "";
         string companyID = "";
 
-        public Int1099Data data = new Int1099Data();
-        public Form1099GenericData genData = new Form1099GenericData();
+        public Form1099IntRecord data = new Form1099IntRecord();
+        public GenericFormData genData = new GenericFormData();
         public List<Form1099StateEntry> state_list = new List<Form1099StateEntry>();
         
         WELSANOR.MainSecurityManager amdDal = new WELSANOR.MainSecurityManager();
         PublicVariables pb = new PublicVariables();
         DataUtilities dU = new DataUtilities();
-        Form1099Validator validator = new Form1099Validator();
+        FormValidator validator = new FormValidator();
 
         /// <summary>
         /// The form type passed to the loader is fixed to "1099OID". The list created above is
@@ -42,9 +42,9 @@ namespace TorsaVan
         /// This overload sums over many forms. The overload taking one form and the correction
         /// flags builds a single form's total group instead.
         /// </summary>
-        public Oid1099Data Process1099OIDTotalGrp(List<Main1099> _1099List)
+        public _1099OIDdata Process1099OIDTotalGrp(List<Main1099> _1099List)
         {
-            Oid1099Data _1099TotalGroupdata = new Oid1099Data();
+            _1099OIDdata _1099TotalGroupdata = new _1099OIDdata();
 
             // Unparsable or empty amounts count as 0 and record no error. This differs from the
             // per-form path, which goes through Get1099AmountValue. Example: Field4 values
@@ -75,9 +75,9 @@ namespace TorsaVan
         /// <summary>
         /// Presence of a state is not checked here. The caller chooses which states to total.
         /// </summary>
-        public OidState1099Data Process1099OID_StateTotalGrp(List<Main1099> _1099oidList, string state)
+        public _1099OIDStateData Process1099OID_StateTotalGrp(List<Main1099> _1099oidList, string state)
         {
-            OidState1099Data stateTotalGroupData = new OidState1099Data();
+            _1099OIDStateData stateTotalGroupData = new _1099OIDStateData();
 
             // A form matches if either state slot equals the state, so it is counted once even
             // when both slots name the same state. The comparison is exact and case-sensitive.
@@ -125,9 +125,9 @@ namespace TorsaVan
         /// This overload has no correction handling, so amounts and indicators are always filled
         /// from the form.
         /// </summary>
-        public Oid1099Data Process1099OIDDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)//passes in the column data for 1 recipient, returns the data structure to be used in the producer
+        public _1099OIDdata Process1099OIDDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)//passes in the column data for 1 recipient, returns the data structure to be used in the producer
         {
-            Oid1099Data _1099detaildata = new Oid1099Data();//create the data structure to pass to the producer to be filled
+            _1099OIDdata _1099detaildata = new _1099OIDdata();//create the data structure to pass to the producer to be filled
 
             // Only an exact "C" sets the indicator. Every other value, including empty, leaves it
             // blank.
@@ -215,9 +215,9 @@ namespace TorsaVan
         }
 
         //strict version of TOTAL GROUP - this will blank any values that should be blank
-        public Oid1099Data Process1099OIDTotalGrp(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)//passes in the column data for 1 recippient, returns the data structure to be used in the producer
+        public _1099OIDdata Process1099OIDTotalGrp(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)//passes in the column data for 1 recippient, returns the data structure to be used in the producer
         {
-            Oid1099Data _1099totalgroupdata = new Oid1099Data();//create the data structure to pass to the producer to be filled
+            _1099OIDdata _1099totalgroupdata = new _1099OIDdata();//create the data structure to pass to the producer to be filled
 
             // In a correction for a wrong form or wrong recipient, every amount is blanked. State
             // entries are still emitted with only their abbreviation, so the state list keeps the
@@ -237,9 +237,9 @@ namespace TorsaVan
 
                 if (current1099.Field12 != "")
                 {
-                    _1099totalgroupdata.e1099OID_StateTotalList = new List<OidState1099Data>();
+                    _1099totalgroupdata.e1099OID_StateTotalList = new List<_1099OIDStateData>();
 
-                    OidState1099Data stateData1 = new OidState1099Data();
+                    _1099OIDStateData stateData1 = new _1099OIDStateData();
 
                     stateData1.e1099OID_StateTotalStateAbbreviationCd = current1099.Field12;
                     // Count and withholding are blanked together. Neither is reported for a
@@ -254,9 +254,9 @@ namespace TorsaVan
                 {
                     if (current1099.Field12 == "")//if the first state object is null create the list here before the second adds itself
                     {
-                        _1099totalgroupdata.e1099OID_StateTotalList = new List<OidState1099Data>();
+                        _1099totalgroupdata.e1099OID_StateTotalList = new List<_1099OIDStateData>();
                     }
-                    OidState1099Data stateData2 = new OidState1099Data();
+                    _1099OIDStateData stateData2 = new _1099OIDStateData();
 
                     stateData2.e1099OID_StateTotalStateAbbreviationCd = current1099.Field15;
                     stateData2.e1099OID_StateTotalTotalReportedRcpntFormCnt = "";
@@ -282,9 +282,9 @@ namespace TorsaVan
 
                 if (current1099.Field12 != "")
                 {
-                    _1099totalgroupdata.e1099OID_StateTotalList = new List<OidState1099Data>();
+                    _1099totalgroupdata.e1099OID_StateTotalList = new List<_1099OIDStateData>();
 
-                    OidState1099Data stateData1 = new OidState1099Data();
+                    _1099OIDStateData stateData1 = new _1099OIDStateData();
 
                     stateData1.e1099OID_StateTotalStateAbbreviationCd = current1099.Field12;
                     // The count is "1" because this group stands for one form. Summing across
@@ -300,10 +300,10 @@ namespace TorsaVan
                 {
                     if (current1099.Field12 == "")//if the first state object is null create the list here before the second adds itself
                     {
-                        _1099totalgroupdata.e1099OID_StateTotalList = new List<OidState1099Data>();
+                        _1099totalgroupdata.e1099OID_StateTotalList = new List<_1099OIDStateData>();
                     }
 
-                    OidState1099Data stateData2 = new OidState1099Data();
+                    _1099OIDStateData stateData2 = new _1099OIDStateData();
 
                     stateData2.e1099OID_StateTotalStateAbbreviationCd = current1099.Field15;
                     stateData2.e1099OID_StateTotalTotalReportedRcpntFormCnt = "1";
@@ -317,9 +317,9 @@ namespace TorsaVan
         }
 
         //strict version of DETAIL - this will blank any values that should be blank
-        public Oid1099Data Process1099OIDDetails(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)//passes in the column data for 1 recippient, returns the data structure to be used in the producer
+        public _1099OIDdata Process1099OIDDetails(string companyID, Main1099 current1099, bool incorrectFormFiled, bool incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)//passes in the column data for 1 recippient, returns the data structure to be used in the producer
         {
-            Oid1099Data _1099detaildata = new Oid1099Data();//create the data structure to pass to the producer to be filled
+            _1099OIDdata _1099detaildata = new _1099OIDdata();//create the data structure to pass to the producer to be filled
 
             // In a correction, both indicators are blanked as well as the amounts. The description
             // is not set at all. Each state keeps its abbreviation and state id.

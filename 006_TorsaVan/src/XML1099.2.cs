@@ -280,7 +280,7 @@ namespace TorsaVan
             {
                 // List.Find returns null when no issuer's EIN equals companyID, and the next line
                 // then throws. The issuer list must hold a matching entry before PATR is composed.
-                _1099IssuerData ud = _1099issuerList.Find(x => x.EIN == companyID);
+                IssuerData ud = _1099issuerList.Find(x => x.EIN == companyID);
                 // The credit code is kept in a field as well as being passed to the total group.
                 patrCreditCd = ud.PATR_creditCd;
 

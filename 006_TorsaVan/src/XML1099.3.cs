@@ -202,7 +202,7 @@ namespace TorsaVan
         /// the writer is left at the same depth it started at.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        private void ComposeUSAddress(ref XmlTextWriter xmlWriter, Form1099GenericData current1099Gen)
+        private void ComposeUSAddress(ref XmlTextWriter xmlWriter, GenericFormData current1099Gen)
         {
             xmlWriter.WriteStartElement("USAddress");
             xmlWriter.WriteStartElement("RecipientUSAddressGrp");
@@ -228,7 +228,7 @@ namespace TorsaVan
         /// writing the form amounts. This method leaves it open.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        private void ComposeFrmDetailsGeneric(ref XmlTextWriter xmlWriter, Form1099GenericData current1099Gen, string recordID)
+        private void ComposeFrmDetailsGeneric(ref XmlTextWriter xmlWriter, GenericFormData current1099Gen, string recordID)
         {
             xmlWriter.WriteElementString("TaxYr", strTaxYear);
             xmlWriter.WriteElementString("RecordID", recordID);
@@ -305,7 +305,7 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1098TotalGrp(ref XmlTextWriter xmlWriter, string companyID)
         {
-            MortgageInterestData mortgageData = new MortgageInterestData();
+            Form1098Data mortgageData = new Form1098Data();
             mortgageRecords = mortgageProcessor.Process1098(companyID, strTaxYear);
             mortgageData = mortgageProcessor.Process1098TotalGrp(mortgageRecords);
             xmlWriter.WriteStartElement("TotalGrp");
@@ -330,8 +330,8 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1098Details(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            MortgageInterestData mortgageData = new MortgageInterestData();
-            Form1099GenericData current1099Gen = new Form1099GenericData();
+            Form1098Data mortgageData = new Form1098Data();
+            GenericFormData current1099Gen = new GenericFormData();
             current1099Gen = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
             mortgageData = mortgageProcessor.Process1098Details(strCompanyID, current1099, ref m_err);
             xmlWriter.WriteStartElement("RecordGrp");
@@ -414,7 +414,7 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1098ETotalGrp(ref XmlTextWriter xmlWriter, string companyID)
         {
-            StudentLoanInterestData studentLoanData = new StudentLoanInterestData();
+            Form1098EData studentLoanData = new Form1098EData();
             studentLoanRecords = studentLoanProcessor.Process1098E(companyID, strTaxYear);
             studentLoanData = studentLoanProcessor.Process1098ETotalGrp(studentLoanRecords);
             xmlWriter.WriteStartElement("TotalGrp");
@@ -429,9 +429,9 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1098EDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData genericData = new Form1099GenericData();
+            GenericFormData genericData = new GenericFormData();
             genericData = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
-            StudentLoanInterestData studentLoanData = new StudentLoanInterestData();
+            Form1098EData studentLoanData = new Form1098EData();
             studentLoanData = studentLoanProcessor.Process1098EDetails(strCompanyID, current1099, ref m_err);
             xmlWriter.WriteStartElement("RecordGrp");
             ComposeFrmDetailsGeneric(ref xmlWriter, genericData, recordID);
@@ -449,7 +449,7 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1098TTotalGrp(ref XmlTextWriter xmlWriter, string companyID)
         {
-            TuitionStatementData tuitionData = new TuitionStatementData();
+            Form1098TData tuitionData = new Form1098TData();
             tuitionRecords = tuitionProcessor.Process1098T(companyID, strTaxYear);
             tuitionData = tuitionProcessor.Process1098TotalGrp(tuitionRecords);
             xmlWriter.WriteStartElement("TotalGrp");

@@ -9,9 +9,9 @@ namespace TorsaVan
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void Compose1098TDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData generic_Data = new Form1099GenericData();
+            GenericFormData generic_Data = new GenericFormData();
             generic_Data = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
-            TuitionStatementData _1098tData = new TuitionStatementData();
+            Form1098TData _1098tData = new Form1098TData();
             _1098tData = tuitionProcessor.Process1098TDetails(strCompanyID, current1099, ref m_err);
 
             //1098 T Details 
@@ -45,7 +45,7 @@ namespace TorsaVan
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void Compose1099ATotalGrp(ref XmlTextWriter xmlWriter, string companyID)
         {
-            _1099Adata _1099aData = new _1099Adata();
+            Form1099AData _1099aData = new Form1099AData();
             form1099ARecords = _1099a.Process1099A(companyID, strTaxYear);
             _1099aData = _1099a.ProcesTotalAmtGrp(form1099ARecords);
 
@@ -64,9 +64,9 @@ namespace TorsaVan
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void Compose1099ADetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData generic_Data = new Form1099GenericData();
+            GenericFormData generic_Data = new GenericFormData();
             generic_Data = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
-            _1099Adata _1099aData = new _1099Adata();
+            Form1099AData _1099aData = new Form1099AData();
             _1099aData = _1099a.ProcessADetails(strCompanyID, current1099, ref m_err);
 
             //1099A Details 
@@ -133,7 +133,7 @@ namespace TorsaVan
             {
                 for(int i =0;i< stateList.Count; i++)
                 {
-                    Form1099BStateTotals _1099bStateData = _1099b.Process1099BTotalStateGrp(form1099BRecords, stateList[i]);
+                    _1099BStateData _1099bStateData = _1099b.Process1099BTotalStateGrp(form1099BRecords, stateList[i]);
                     xmlWriter.WriteStartElement("StateTaxTotals");
                     xmlWriter.WriteElementString("StateAbbreviationCd", stateList[i]);
                     xmlWriter.WriteElementString("TotalReportedRcpntFormCnt", _1099bStateData.e1099B_StateTotalTotalReportedRcpntFormCnt);
@@ -156,7 +156,7 @@ namespace TorsaVan
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void Compose1099BDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData generic_Data = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData generic_Data = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             Form1099BData _1099bData = _1099b.Process1099BDetails(strCompanyID, current1099, ref m_err);
 
@@ -268,7 +268,7 @@ namespace TorsaVan
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void Compose1099CDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData generic_Data = new Form1099GenericData();
+            GenericFormData generic_Data = new GenericFormData();
             generic_Data = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             _1099Cdata _1099cData = _1099c.Process1099CDetails(strCompanyID, current1099, ref m_err);

@@ -5,7 +5,6 @@ using System.Windows.Forms;
 using System.Security.Cryptography;
 using WELSANOR;
 using TorsaVan;
-using C1.C1Zip;
 
 
 namespace TorsaVan
@@ -26,7 +25,7 @@ namespace TorsaVan
             // written only when it is nonzero, so an empty element means a zero total. The writer
             // emits elements in call order, so reordering these checks changes the element order
             // in the file.
-            Dividend1099Data grpTotal = new Dividend1099Data();
+            DivFormData grpTotal = new DivFormData();
 
             // The totals are rebuilt from the whole record list on every call.
             grpTotal = _1099div.ProcessDIVTotalGrp(form1099DivRecords);
@@ -91,7 +90,7 @@ namespace TorsaVan
                 {
                     // Each state total is computed afresh over the full record set, so the cost
                     // grows with the number of states times the number of records.
-                    DividendStateTotals DIVStateTotal = _1099div.Process1099DIVTotalState(form1099DivRecords, stateList[i]);
+                    DivFormData DIVStateTotal = _1099div.Process1099DIVTotalState(form1099DivRecords, stateList[i]);
                     xmlWriter.WriteStartElement("DorvolioDiv1099State");
                     xmlWriter.WriteElementString("AmState", stateList[i]);
                     // Unlike the grand totals, every state element is written on every call, zero
@@ -138,9 +137,9 @@ namespace TorsaVan
             // Writes one recipient detail record. The generic payee data and the dividend amounts
             // are built separately, and both builders can report into m_err. Nothing here checks
             // m_err before writing.
-            Form1099GenericData detailData = new Form1099GenericData();
+            GenericFormData detailData = new GenericFormData();
             detailData = genericProcessor.ProcessGenericData(this.strCompanyID, current1099, ref m_err);
-            Dividend1099Data DIVDetail = _1099div.Process1099DIVDetails(strCompanyID, current1099, ref m_err);
+            DivFormData DIVDetail = _1099div.Process1099DIVDetails(strCompanyID, current1099, ref m_err);
 
             // Everything written until the final WriteEndElement, state blocks included, ends up
             // inside this DorvolioDiv1099Dtl element.
@@ -250,7 +249,7 @@ namespace TorsaVan
             // Writes the interest grand-total group from form1099IntRecords. It follows the same
             // rule as the dividend totals: an amount is written only when it differs from the
             // fifteen-zero string, and elements are emitted in call order.
-            Int1099Data grpTotal = new Int1099Data();
+            Form1099IntRecord grpTotal = new Form1099IntRecord();
 
             // The totals are recomputed from the full interest record list on every call.
             grpTotal = interestProcessor.Process1099INTTotalGrp(form1099IntRecords);
@@ -300,7 +299,7 @@ namespace TorsaVan
                 for (int i = 0; i < stateList.Count; i++)
                 {
                     // Each state's totals are computed over the whole interest record list.
-                    _1099INTStateData INTStateTotal = interestProcessor.Process1099INTStateTotal(form1099IntRecords, stateList[i]);
+                    Form1099IntRecord INTStateTotal = interestProcessor.Process1099INTStateTotal(form1099IntRecords, stateList[i]);
                     xmlWriter.WriteStartElement("DorvolioInt1099State");
                     xmlWriter.WriteElementString("AmState", stateList[i]);
                     // Every element is written unconditionally, zeros included, just as with the

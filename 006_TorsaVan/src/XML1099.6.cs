@@ -18,11 +18,11 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1099INTDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData data = new Form1099GenericData();
+            GenericFormData data = new GenericFormData();
             data = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
             // Uses the strCompanyID field, and both processors may set m_err. Nothing here checks
             // it before writing.
-            Int1099Data _1099int_data = interestProcessor.Process1099INTDetails(strCompanyID, current1099, ref m_err);
+            Form1099IntRecord _1099int_data = interestProcessor.Process1099INTDetails(strCompanyID, current1099, ref m_err);
 
             // The Record element wraps the shared fields and the INT-specific ones. It stays open
             // until the final end call.
@@ -211,7 +211,7 @@ namespace TorsaVan
         private void Compose1099KDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
             //Retrieve the generic record data
-            Form1099GenericData data = new Form1099GenericData();
+            GenericFormData data = new GenericFormData();
             data = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             // Uses the strCompanyID field. m_err may be set by either processor, and the record is

@@ -3,9 +3,6 @@ namespace TorsaVan
     using System.Collections.Generic;
     using System.Linq;
     using System.Xml;
-    using ClassLargeDataProc;
-    using InterfaceDAL;
-    using static TorsaVan.ClassXML1099Data.GenericAllData;
 
     internal partial class XML1099
     {
@@ -152,7 +149,7 @@ namespace TorsaVan
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void Compose1099MISCDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData tmpdatagen = new Form1099GenericData();
+            GenericFormData tmpdatagen = new GenericFormData();
             // Both processors run before any element is opened, so the form element is started
             // only after all its data is gathered.
             tmpdatagen = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
@@ -366,7 +363,7 @@ namespace TorsaVan
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void Compose1099NECDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData tmpdatagen = new Form1099GenericData();
+            GenericFormData tmpdatagen = new GenericFormData();
             tmpdatagen = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             _1099NECdata tmpdatanec = new _1099NECdata();

@@ -11,7 +11,7 @@ namespace TorsaVan
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void Compose1099OIDTotalGrp(ref XmlTextWriter xmlWriter, string companyID)
 		{
-			Oid1099Data oidData = new Oid1099Data();
+			_1099OIDdata oidData = new _1099OIDdata();
 			// The records come from the form1099OidRecords field, which this method never loads.
 			// They must be filled before it runs. The PATR, Q and R total groups are different:
 			// each reloads its own records first.
@@ -76,7 +76,7 @@ namespace TorsaVan
 			{
 				// Totals for each state are produced from the full OID record set, passing the
 				// state code. Groups are written in the order of stateList.
-				OidState1099Data obj = OidProcessor.Process1099OID_StateTotalGrp(form1099OidRecords, stateList[i]);
+				_1099OIDStateData obj = OidProcessor.Process1099OID_StateTotalGrp(form1099OidRecords, stateList[i]);
 				xmlWriter.WriteStartElement(StringResources.XmlStringTable.GetString(138654));
 				// The state code comes first in each group, before the count and amounts. Unlike
 				// the OID total group, every amount here is written without a comparison.
@@ -100,12 +100,12 @@ namespace TorsaVan
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void Compose1099OIDDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
 		{
-			Form1099GenericData genericData = new Form1099GenericData();
+			GenericFormData genericData = new GenericFormData();
 			// The payee data and the OID values are both built from the strCompanyID field and
 			// current1099, not from a parameter. Both processors report through the same m_err,
 			// passed by reference, so errors from either step end up there.
 			genericData = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
-			Oid1099Data oidData = new Oid1099Data();
+			_1099OIDdata oidData = new _1099OIDdata();
 			oidData = OidProcessor.Process1099OIDDetails(strCompanyID, current1099, ref m_err);
 			xmlWriter.WriteStartElement(StringResources.XmlStringTable.GetString(139310));
 			// The shared payee elements go inside the detail element, before any form-specific
@@ -188,7 +188,7 @@ namespace TorsaVan
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void Compose1099PATRTotalGrp(ref XmlTextWriter xmlWriter, string companyID, string patrCreditCd)
 		{
-			PatrFormData patrData = new PatrFormData();
+			_1099PATRdata patrData = new _1099PATRdata();
 			// Reloads form1099PatrRecords for companyID and the year in strTaxYear, replacing
 			// whatever the field held before. The totals are computed from this fresh set.
 			form1099PatrRecords = PatrProcessor.Process1099PATR(companyID, strTaxYear);
@@ -221,9 +221,9 @@ namespace TorsaVan
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void Compose1099PATRDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
 		{
-			Form1099GenericData genericData = new Form1099GenericData();
+			GenericFormData genericData = new GenericFormData();
 			genericData = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
-			PatrFormData patrData = new PatrFormData();
+			_1099PATRdata patrData = new _1099PATRdata();
 			// This processor takes no error reference, so only the payee data step can report
 			// through m_err for PATR details.
 			patrData = PatrProcessor.Process1099PATRDetails(strCompanyID, current1099);
@@ -252,7 +252,7 @@ namespace TorsaVan
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void Compose1099QTotalGrp(ref XmlTextWriter xmlWriter, string companyID)
 		{
-			Form1099QRecord qData = new Form1099QRecord();
+			Form1099QData qData = new Form1099QData();
 			// Reloads form1099QRecords for companyID and strTaxYear, replacing the field's
 			// previous contents before the totals are summed.
 			form1099QRecords = QProcessor.Process1099Q(companyID, strTaxYear);
@@ -278,9 +278,9 @@ namespace TorsaVan
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void Compose1099QDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
 		{
-			Form1099GenericData genericData = new Form1099GenericData();
+			GenericFormData genericData = new GenericFormData();
 			genericData = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
-			Form1099QRecord qData = new Form1099QRecord();
+			Form1099QData qData = new Form1099QData();
 			qData = QProcessor.Process1099QDetails(strCompanyID, current1099, ref m_err);
 			xmlWriter.WriteStartElement(StringResources.XmlStringTable.GetString(142050));
 			// The shared payee elements come first, before the distribution amounts.

@@ -12,132 +12,6 @@ namespace TorsaVan
 {
     partial class XML1099
     {
-        private List<string> m_validComp;
-        private int m_valid_count;
-        private int invalid_count;
-        private List<ErrorUtilities> m_vendorErrList;
-        private bool CFSFflag;
-        private _1099_UniqueTransmissionID transmissionID;
-        private string uniqueTransmissionID;
-        private List<_1099grid> _1099list;
-        private _1099Transmitter transmitter;
-        private List<_1099IssuerData> _1099issuerList;
-        private bool m_replaceTrans;
-        private bool m_replaceSub;
-        private string m_replaceRecieptID;
-        private bool m_dontIncludeUnder;
-        private int totalFileSent;
-        private Form1099Validator validator;
-        private GenericFormProcessor genericProcessor;
-        private StudentLoanInterestProcessor studentLoanProcessor;
-        private List<Main1099> studentLoanRecords;
-        private TuitionStatementProcessor tuitionProcessor;
-        private List<Main1099> tuitionRecords;
-        private MortgageInterestProcessor mortgageProcessor;
-        private List<Main1099> mortgageRecords;
-        private _1099A _1099a;
-        private List<Main1099> form1099ARecords;
-        private Form1099BProcessor _1099b;
-        private List<Main1099> form1099BRecords;
-        private _1099C _1099c;
-        private List<Main1099> form1099CRecords;
-        private Dividend1099Processor _1099div;
-        private List<Main1099> form1099DivRecords;
-        private Interest1099Processor interestProcessor;
-        private List<Main1099> form1099IntRecords;
-        private Form1099Misc miscProcessor;
-        private List<Main1099> form1099MiscRecords;
-        private PaymentCard1099Processor paymentCardProcessor;
-        private List<Main1099> form1099KRecords;
-        private _1099NEC necProcessor;
-        private List<Main1099> form1099NecRecords;
-        private Oid1099Processor OidProcessor;
-        private List<Main1099> form1099OidRecords;
-        private PatrForm1099 PatrProcessor;
-        private List<Main1099> form1099PatrRecords;
-        private QForm1099 QProcessor;
-        private List<Main1099> form1099QRecords;
-        private Form1099RProcessor RProcessor;
-        private List<Main1099> form1099RRecords;
-        private _1099S _1099s;
-        private List<Main1099> form1099SRecords;
-        private _1099SA _1099sa;
-        private List<Main1099> form1099SaRecords;
-        private _1099IssuerData issuerData;
-        private _1099Issuer issuer;
-        private List<string> stateList;
-        private int issuerCnt;
-        private List<_1099grid> test_m_grid;
-        private List<ErrorUtilities> m_err;
-        private string patrCreditCd;
-        private List<_1099grid> m_addedCompany;
-        private bool cutFile;
-
-        [MethodImpl(MethodImplOptions.NoInlining)]
-        public XML1099()
-        {
-            m_validComp = new List<string>();
-            m_valid_count = 0;
-            invalid_count = 0;
-            m_vendorErrList = new List<ErrorUtilities>();
-            CFSFflag = false;
-            transmissionID = new _1099_UniqueTransmissionID();
-            uniqueTransmissionID = "";
-            _1099list = new List<_1099grid>();
-            transmitter = new _1099Transmitter();
-            _1099issuerList = new List<_1099IssuerData>();
-            m_replaceTrans = false;
-            m_replaceSub = false;
-            m_replaceRecieptID = "";
-            m_dontIncludeUnder = false;
-            totalFileSent = 0;
-            validator = new Form1099Validator();
-            genericProcessor = new GenericFormProcessor();
-            studentLoanProcessor = new StudentLoanInterestProcessor();
-            studentLoanRecords = new List<Main1099>();
-            tuitionProcessor = new TuitionStatementProcessor();
-            tuitionRecords = new List<Main1099>();
-            mortgageProcessor = new MortgageInterestProcessor();
-            mortgageRecords = new List<Main1099>();
-            _1099a = new _1099A();
-            form1099ARecords = new List<Main1099>();
-            _1099b = new Form1099BProcessor();
-            form1099BRecords = new List<Main1099>();
-            _1099c = new _1099C();
-            form1099CRecords = new List<Main1099>();
-            _1099div = new Dividend1099Processor();
-            form1099DivRecords = new List<Main1099>();
-            interestProcessor = new Interest1099Processor();
-            form1099IntRecords = new List<Main1099>();
-            miscProcessor = new Form1099Misc();
-            form1099MiscRecords = new List<Main1099>();
-            paymentCardProcessor = new PaymentCard1099Processor();
-            form1099KRecords = new List<Main1099>();
-            necProcessor = new _1099NEC();
-            form1099NecRecords = new List<Main1099>();
-            OidProcessor = new Oid1099Processor();
-            form1099OidRecords = new List<Main1099>();
-            PatrProcessor = new PatrForm1099();
-            form1099PatrRecords = new List<Main1099>();
-            QProcessor = new QForm1099();
-            form1099QRecords = new List<Main1099>();
-            RProcessor = new Form1099RProcessor();
-            form1099RRecords = new List<Main1099>();
-            _1099s = new _1099S();
-            form1099SRecords = new List<Main1099>();
-            _1099sa = new _1099SA();
-            form1099SaRecords = new List<Main1099>();
-            issuerData = new _1099IssuerData();
-            issuer = new _1099Issuer();
-            stateList = new List<string>();
-            issuerCnt = 0;
-            test_m_grid = new List<_1099grid>();
-            m_err = new List<ErrorUtilities>();
-            patrCreditCd = "";
-            m_addedCompany = new List<_1099grid>();
-            cutFile = false;
-        }
-
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1099R_StateTotalGrp(ref XmlTextWriter xmlWriter, string companyID, List<Main1099> tempList)
         {
@@ -174,7 +48,7 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1099RDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            Form1099GenericData generic1099 = new Form1099GenericData();
+            GenericFormData generic1099 = new GenericFormData();
             // Uses strCompanyID, not a parameter, so it must already hold the company being
             // written.
             generic1099 = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
@@ -287,7 +161,7 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1099STotalGrp(ref XmlTextWriter xmlWriter, string companyID)
         {
-            _1099Sdata total1099 = new _1099Sdata();
+            Form1099SData total1099 = new Form1099SData();
             // This replaces form1099SRecords with the records for this company and strTaxYear.
             // Anything that reads that list after this call sees this company's records, so this
             // call must come before any such use.
@@ -313,8 +187,8 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1099SDetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            _1099Sdata detail = new _1099Sdata();
-            Form1099GenericData generic = new Form1099GenericData();
+            Form1099SData detail = new Form1099SData();
+            GenericFormData generic = new GenericFormData();
             generic = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
             detail = _1099s.Process1099SDetails(strCompanyID, current1099, ref m_err);
 
@@ -350,7 +224,7 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1099SATotalGrp(ref XmlTextWriter xmlWriter, string companyID)
         {
-            _1099SAdata total1099 = new _1099SAdata();
+            Form1099SAData total1099 = new Form1099SAData();
             // This replaces form1099SaRecords with the records for this company and strTaxYear.
             // The totals below are built only from that list, so a stale list from another company
             // is never summed here.
@@ -370,8 +244,8 @@ namespace TorsaVan
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void Compose1099SADetails(ref XmlTextWriter xmlWriter, Main1099 current1099, string recordID)
         {
-            _1099SAdata detail = new _1099SAdata();
-            Form1099GenericData generic1099 = new Form1099GenericData();
+            Form1099SAData detail = new Form1099SAData();
+            GenericFormData generic1099 = new GenericFormData();
             generic1099 = genericProcessor.ProcessGenericData(strCompanyID, current1099, ref m_err);
             detail = _1099sa.Process1099SADetails(strCompanyID, current1099, ref m_err);
             xmlWriter.WriteStartElement("Form1099SADetails");

@@ -9,7 +9,6 @@ using System.Xml.Serialization;
 using System.Data.SqlClient;
 using System.Data;
 using System.Windows.Forms;
-using C1.C1Zip;
 using WELSANOR;
 
 namespace TorsaVan {
@@ -26,14 +25,14 @@ namespace TorsaVan {
         private int invalid_count = 0;
         private List<ErrorUtilities> m_vendorErrList = new List<ErrorUtilities>();
         private bool CFSFflag = false;
-        private Preparer preaparer;
+        private PreparerInfo preaparer;
         public string strTaxYear = "";
         private string strTcc = "";
-        private _1099_UniqueTransmissionID transmissionID = new _1099_UniqueTransmissionID();
+        private TransmissionIdGenerator transmissionID = new TransmissionIdGenerator();
         private string uniqueTransmissionID = "";
         private List<_1099grid> _1099list = new List<_1099grid>();
-        private _1099Transmitter transmitter = new _1099Transmitter();
-        private List<_1099IssuerData> _1099issuerList = new List<_1099IssuerData>();
+        private TransmitterInfo transmitter = new TransmitterInfo();
+        private List<IssuerData> _1099issuerList = new List<IssuerData>();
 
         private Boolean m_replaceTrans = false;
         private Boolean m_replaceSub = false;
@@ -43,13 +42,13 @@ namespace TorsaVan {
         private int totalFileSent = 0;
 
         // 1099 Object
-        Form1099Validator validator = new Form1099Validator();
-        Form1099GenericProcessor genericProcessor = new Form1099GenericProcessor();
-        StudentLoanInterestProcessor studentLoanProcessor = new StudentLoanInterestProcessor(); List<Main1099> studentLoanRecords = new List<Main1099>();
-        TuitionStatementProcessor tuitionProcessor = new TuitionStatementProcessor(); List<Main1099> tuitionRecords = new List<Main1099>();
-        MortgageInterestProcessor mortgageProcessor = new MortgageInterestProcessor(); List<Main1099> mortgageRecords = new List<Main1099>();
+        FormValidator validator = new FormValidator();
+        GenericFormProcessor genericProcessor = new GenericFormProcessor();
+        Form1098EProcessor studentLoanProcessor = new Form1098EProcessor(); List<Main1099> studentLoanRecords = new List<Main1099>();
+        Form1098TProcessor tuitionProcessor = new Form1098TProcessor(); List<Main1099> tuitionRecords = new List<Main1099>();
+        Form1098Processor mortgageProcessor = new Form1098Processor(); List<Main1099> mortgageRecords = new List<Main1099>();
         
-        _1099A _1099a = new _1099A(); List<Main1099> form1099ARecords = new List<Main1099>();
+        Form1099AProcessor _1099a = new Form1099AProcessor(); List<Main1099> form1099ARecords = new List<Main1099>();
         Form1099BProcessor _1099b = new Form1099BProcessor(); List<Main1099> form1099BRecords = new List<Main1099>();
         _1099C _1099c = new _1099C(); List<Main1099> form1099CRecords = new List<Main1099>();
         Dividend1099Processor _1099div = new Dividend1099Processor(); List<Main1099> form1099DivRecords = new List<Main1099>();
@@ -58,13 +57,13 @@ namespace TorsaVan {
         Form1099KProcessor paymentCardProcessor = new Form1099KProcessor(); List<Main1099> form1099KRecords = new List<Main1099>();
         _1099NEC necProcessor = new _1099NEC(); List<Main1099> form1099NecRecords = new List<Main1099>();
         Oid1099Processor OidProcessor = new Oid1099Processor(); List<Main1099> form1099OidRecords = new List<Main1099>();
-        PatrForm1099 PatrProcessor = new PatrForm1099(); List<Main1099> form1099PatrRecords = new List<Main1099>();
-        QForm1099 QProcessor = new QForm1099(); List<Main1099> form1099QRecords = new List<Main1099>();
+        _1099PATR PatrProcessor = new _1099PATR(); List<Main1099> form1099PatrRecords = new List<Main1099>();
+        Form1099QProcessor QProcessor = new Form1099QProcessor(); List<Main1099> form1099QRecords = new List<Main1099>();
         Form1099RProcessor RProcessor = new Form1099RProcessor(); List<Main1099> form1099RRecords = new List<Main1099>();
         _1099S _1099s = new _1099S(); List<Main1099> form1099SRecords = new List<Main1099>();
-        _1099SA _1099sa = new _1099SA(); List<Main1099> form1099SaRecords = new List<Main1099>();
-        _1099IssuerData issuerData = new _1099IssuerData();
-        _1099Issuer issuer = new _1099Issuer();
+        Form1099SAProcessor _1099sa = new Form1099SAProcessor(); List<Main1099> form1099SaRecords = new List<Main1099>();
+        IssuerData issuerData = new IssuerData();
+        Issuer1099Processor issuer = new Issuer1099Processor();
         List<string> stateList = new List<string>();
 
         int issuerCnt = 0;
@@ -89,7 +88,7 @@ namespace TorsaVan {
             Boolean ret = true;
 
             
-            _1099IssuerData issuer = _1099issuerList.Find(item => item.IssuerTIN == strCompId);
+            IssuerData issuer = _1099issuerList.Find(item => item.IssuerTIN == strCompId);
             if (issuer.IssuerTIN.Length == 0) {
                 ErrorUtilities worker = new ErrorUtilities();
                 worker.strBusinessID = strCompId;
@@ -121,7 +120,7 @@ namespace TorsaVan {
         /// written through valid_Count. strFile is assigned only when at least one file was
         /// written; otherwise it keeps the caller's value and no message is shown.
         /// </summary>
-        public List<ErrorUtilities> composeXML(string strYear, _1099Transmitter transmitter1099, List<_1099IssuerData> issuerList, List<_1099grid> lst1099List, ref string strFile, Preparer pr, ref List<String> validComp, ref int valid_Count, bool dontIncludeUnder, bool stateDirectFiling) {
+        public List<ErrorUtilities> composeXML(string strYear, TransmitterInfo transmitter1099, List<IssuerData> issuerList, List<_1099grid> lst1099List, ref string strFile, PreparerInfo pr, ref List<String> validComp, ref int valid_Count, bool dontIncludeUnder, bool stateDirectFiling) {
             
             FileUtilities fileUtilities = new FileUtilities();
             WinRegistry winReg = new WinRegistry();
@@ -198,7 +197,7 @@ namespace TorsaVan {
             return _listErrorcompany;
         }
 
-        public List<ErrorUtilities> composeXML_Replace(string strYear, _1099Transmitter transmitter1099, List<_1099IssuerData> issuerList, List<_1099grid> lst1099List, ref string strFile, Preparer pr, ref List<String> validComp, ref int valid_Count, Boolean replaceTrans, String replaceID, bool dontIncludeUnder)  {
+        public List<ErrorUtilities> composeXML_Replace(string strYear, TransmitterInfo transmitter1099, List<IssuerData> issuerList, List<_1099grid> lst1099List, ref string strFile, PreparerInfo pr, ref List<String> validComp, ref int valid_Count, Boolean replaceTrans, String replaceID, bool dontIncludeUnder)  {
             
             FileUtilities fileUtilities = new FileUtilities();
             WinRegistry winReg = new WinRegistry();

@@ -5,8 +5,6 @@ using System.Windows.Forms;
 using System.Xml;
 
 using System.IO;
-using OblaLor;
-using C1.C1Zip;
 
 namespace TorsaVan
 {
@@ -31,18 +29,18 @@ namespace TorsaVan
         #endregion
 
         #region Objects
-        private Preparer m_preaparer;
-        private _1099IssuerData m_issuerData;
-        private _1099Transmitter m_transmitter;
-        private Form1099Validator validator;
+        private PreparerInfo m_preaparer;
+        private IssuerData m_issuerData;
+        private TransmitterInfo m_transmitter;
+        private FormValidator validator;
         /// <summary>
         /// Public, but composeXML overwrites it with its taxYr argument before anything is written.
         /// </summary>
         public string strTaxYear;
-        private _1099_UniqueTransmissionID transmissionID;
+        private TransmissionIdGenerator transmissionID;
         private string m_transmissionID;
         private string m_uniqueRecordID;
-        private _1099CorrectedGrid m_correctedGrid;
+        private CorrectedEntryGrid m_correctedGrid;
         #endregion
 
         /// <summary>
@@ -52,8 +50,8 @@ namespace TorsaVan
         Main1099 temp;
         XMLutil util;
         PreparerInfo pr;
-        _1099Generic generic;
-        _1099Issuer issuer;
+        GenericFormProcessor generic;
+        Issuer1099Processor issuer;
         DataUtilities dU;
         List<String> m_validComp;
         List<ErrorUtilities> m_err;
@@ -67,16 +65,16 @@ namespace TorsaVan
 
 
         Form1099AProcessor _1099a;
-        _1099B _1099b;
+        Form1099BProcessor _1099b;
         _1099C _1099c;
-        _1099DIV _1099div;
-        _1099INT _1099int;
-        _1099K _1099k;
-        _1099MISC _1099misc;
+        Dividend1099Processor _1099div;
+        Interest1099Processor _1099int;
+        Form1099KProcessor _1099k;
+        Form1099Misc _1099misc;
         _1099NEC _1099nec;
-        _1099OID _1099oid;
+        Oid1099Processor _1099oid;
         Form1099QProcessor _1099q;
-        _1099R _1099r;
+        Form1099RProcessor _1099r;
         _1099S _1099s;
         Form1099SAProcessor _1099sa;
         Form1098Processor _1098;
@@ -90,11 +88,11 @@ namespace TorsaVan
         /// </summary>
         public List<ErrorUtilities> composeXML(
                string taxYr,
-               _1099Transmitter _1099Transmitter,
+               TransmitterInfo _1099Transmitter,
                string uniqueRecordID,
-               _1099CorrectedGrid correctedGrid,
+               CorrectedEntryGrid correctedGrid,
                ref string fileDir,
-               Preparer preparer,
+               PreparerInfo preparer,
                ref List<String> validComp)
         {
             // The preparer must be loaded before createXML, because the manifest's contact name,
@@ -346,7 +344,7 @@ namespace TorsaVan
         /// Loads the stored correction for the grid's vendor and form type in the current tax year.
         /// The companyID argument selects the company.
         /// </summary>
-        private Main1099 ProcessCorrectedEntry(string companyID, _1099CorrectedGrid correctedGrid)
+        private Main1099 ProcessCorrectedEntry(string companyID, CorrectedEntryGrid correctedGrid)
         {
             Main1099 _1099 = dU.getCorrectedEntry(companyID, strTaxYear, correctedGrid.idVendor, correctedGrid.type1099);
 
@@ -622,7 +620,7 @@ namespace TorsaVan
             xmlWriter.WriteEndElement();//End FilerGrp
         }
 
-        private void ComposePrevSubmittedRecipient(ref XmlTextWriter xmlWriter, Form1099GenericData genData)
+        private void ComposePrevSubmittedRecipient(ref XmlTextWriter xmlWriter, GenericFormData genData)
         {
 
             xmlWriter.WriteStartElement("PrevSubmittedRecipientGrp");
@@ -694,7 +692,7 @@ namespace TorsaVan
         /// Writes the parts every form record shares: year, correction markers, previous recipient,
         /// and corrected recipient with address. It also adds the recipient lines to the summary.
         /// </summary>
-        private void ComposeGeneralFrmDetails(ref XmlTextWriter xmlWriter, Form1099GenericData genericData)
+        private void ComposeGeneralFrmDetails(ref XmlTextWriter xmlWriter, GenericFormData genericData)
         {
 
             //Genral Form Details (Common to all 1099 Xml)
@@ -770,7 +768,7 @@ namespace TorsaVan
         /// <summary>
         /// Writes the recipient's mailing address as MailingAddressGrp with a nested USAddress.
         /// </summary>
-        private void ComposeUSAddress(ref XmlTextWriter xmlWriter, Form1099GenericData current1099Gen)
+        private void ComposeUSAddress(ref XmlTextWriter xmlWriter, GenericFormData current1099Gen)
         {
             xmlWriter.WriteStartElement("MailingAddressGrp");
             xmlWriter.WriteStartElement("USAddress");
@@ -813,7 +811,7 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099ADetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             Form1099AData _1099A_Detail = _1099a.ProcessADetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
@@ -846,7 +844,7 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099BTotalGrp(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            _1099Bdata _1099B_TotalGrp = _1099b.Process1099BTotalGrp_Corrected(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            Form1099BData _1099B_TotalGrp = _1099b.Process1099BTotalGrp_Corrected(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099BTotalsGrp");
                 xmlWriter.WriteElementString("TotalFederalIncomeTaxWithheldAmt", _1099B_TotalGrp.e1099B_TotalFederalIncomeTaxWithheldAmt);
@@ -895,9 +893,9 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099BDetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
-            _1099Bdata _1099B_Detail = _1099b.Process1099BDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            Form1099BData _1099B_Detail = _1099b.Process1099BDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
 
             xmlWriter.WriteStartElement("IRS1099B");
@@ -984,7 +982,7 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099CDetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
             _1099Cdata _1099C_Detail = _1099c.Process1099CDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
     
             xmlWriter.WriteStartElement("IRS1099C");
@@ -1010,7 +1008,7 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099DIVTotalGrp(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            _1099DIVdata _1099DIV_TotalGrp = _1099div.Process1099DivTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            DivFormData _1099DIV_TotalGrp = _1099div.Process1099DivTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099DIVTotalsGrp");
                 xmlWriter.WriteElementString("TotalFederalIncomeTaxWithheldAmt", _1099DIV_TotalGrp.e1099DIV_TotalFederalIncomeTaxWithheldAmt);
@@ -1043,7 +1041,7 @@ namespace TorsaVan
             // dividend amounts repeat the file-wide totals.
             if (_1099DIV_TotalGrp.e1099DIVTotalStateList != null)
             {
-                foreach (_1099DIVStateData states in _1099DIV_TotalGrp.e1099DIVTotalStateList)
+                foreach (DivFormData states in _1099DIV_TotalGrp.e1099DIVTotalStateList)
                 {
                     xmlWriter.WriteStartElement("State");
                         xmlWriter.WriteElementString("StateAbbreviationCd", states.e1099DIV_StateTotalStateAbbreviationCd);
@@ -1082,9 +1080,9 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099DivDetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
-            _1099DIVdata _1099Div_Detail = _1099div.Process1099DIVDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            DivFormData _1099Div_Detail = _1099div.Process1099DIVDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099DIV");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1136,7 +1134,7 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099INTTotalGrp(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            _1099INTdata _1099INT_TotalGrp = _1099int.Process1099INTTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            Form1099IntRecord _1099INT_TotalGrp = _1099int.Process1099INTTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099INTTotalsGrp");
                 xmlWriter.WriteElementString("TotalInterestIncomeAmt", _1099INT_TotalGrp.e1099INT_TotalInterestIncomeAmt);
@@ -1158,7 +1156,7 @@ namespace TorsaVan
             // other forms, and the order is part of the output.
             if (_1099INT_TotalGrp.e1099INT_TotalState != null)
             {
-                foreach (_1099INTStateData states in _1099INT_TotalGrp.e1099INT_TotalState)
+                foreach (Form1099IntRecord states in _1099INT_TotalGrp.e1099INT_TotalState)
                     {
                     xmlWriter.WriteStartElement("State");
                         xmlWriter.WriteElementString("StateAbbreviationCd", states.e1099INT_StateTotalStateAbbreviationCd);
@@ -1187,9 +1185,9 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099INTDetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID,current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID,current1099, ref m_err);
 
-            _1099INTdata _1099INT_Detail = _1099int.Process1099INTDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            Form1099IntRecord _1099INT_Detail = _1099int.Process1099INTDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099INT");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1231,7 +1229,7 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099KTotalGrp(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            _1099Kdata _1099K_TotalGrp = _1099k.Process1099KTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            PaymentCard1099Data _1099K_TotalGrp = _1099k.Process1099KTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099KTotalsGrp");
                 xmlWriter.WriteElementString("TotalFederalIncomeTaxWithheldAmt", _1099K_TotalGrp.e1099K_TotalFederalIncomeTaxWithheldAmt);
@@ -1256,7 +1254,7 @@ namespace TorsaVan
             // tips and monthly amounts repeat the file-wide totals for every state.
             if (_1099K_TotalGrp.e1099K_StateTotalList != null)
             {
-                foreach (_1099KStateData states in _1099K_TotalGrp.e1099K_StateTotalList)
+                foreach (PaymentCardStateData states in _1099K_TotalGrp.e1099K_StateTotalList)
                     {
                     xmlWriter.WriteStartElement("State");
                         xmlWriter.WriteElementString("StateAbbreviationCd", states.e1099K_StateTotalStateAbbreviationCd1);
@@ -1290,9 +1288,9 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099KDetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
-            _1099Kdata _1099K_Detail = _1099k.Process1099KDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            PaymentCard1099Data _1099K_Detail = _1099k.Process1099KDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099K");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1430,7 +1428,7 @@ namespace TorsaVan
             // Here the form processor runs before the generic data call, so its errors enter m_err
             // first. A, B, C, DIV, INT and K call the generic data first.
             _1099MISCdata _1099MISC_Detail = _1099misc.Process1099MISCDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
             xmlWriter.WriteStartElement("IRS1099MISC");
 
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1525,7 +1523,7 @@ namespace TorsaVan
         private void Compose1099NECDetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
             _1099NECdata _1099NEC_Detail = _1099nec.Process1099NECDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
             xmlWriter.WriteStartElement("IRS1099NEC");
 
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1618,7 +1616,7 @@ namespace TorsaVan
         {
             _1099OIDdata _1099OID_Detail = _1099oid.Process1099OIDDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099OID");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1680,7 +1678,7 @@ namespace TorsaVan
         {
             Form1099QData _1099Q_Detail = _1099q.Process1099QDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099Q");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1703,7 +1701,7 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099RTotalGrp(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            _1099Rdata _1099R_TotalGrp = _1099r.Process1099RTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            Form1099RRecord _1099R_TotalGrp = _1099r.Process1099RTotalGrp(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099RTotalsGrp");
                 xmlWriter.WriteElementString("TotalFederalIncomeTaxWithheldAmt",
@@ -1731,7 +1729,7 @@ namespace TorsaVan
             // other amount repeats the file-wide totals.
             if (_1099R_TotalGrp.e1099R_StateTotalList != null)
             {
-                foreach (_1099RStateData states in _1099R_TotalGrp.e1099R_StateTotalList)
+                foreach (StateTotalRecord states in _1099R_TotalGrp.e1099R_StateTotalList)
                     {
                     xmlWriter.WriteStartElement("State");
                         xmlWriter.WriteElementString("StateAbbreviationCd", states.e1099R_StateTotalStateAbbreviationCd);
@@ -1772,9 +1770,9 @@ namespace TorsaVan
         /// </summary>
         private void Compose1099RDetails(ref XmlTextWriter xmlWriter, Main1099 current1099)
         {
-            _1099Rdata _1099R_Detail = _1099r.Process1099RDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
+            Form1099RRecord _1099R_Detail = _1099r.Process1099RDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099R");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1825,7 +1823,7 @@ namespace TorsaVan
                 // inside StateTaxInfo.
                 if (_1099R_Detail.e1099R_StateDetailList != null)
                 {
-                    foreach (Form1099StateData states in _1099R_Detail.e1099R_StateDetailList)
+                    foreach (Form1099StateEntry states in _1099R_Detail.e1099R_StateDetailList)
                         {
                     xmlWriter.WriteStartElement("StateTaxInfo");
                         xmlWriter.WriteElementString("StateCd", states.DetailStateAbbreviationCd);
@@ -1873,7 +1871,7 @@ namespace TorsaVan
         {
             Form1099SData _1099s_Detail = _1099s.Process1099SDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099S");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1933,7 +1931,7 @@ namespace TorsaVan
         {
             Form1099SAData _1099SA_Detail = _1099sa.Process1099SADetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("IRS1099SA");
                 ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -1976,7 +1974,7 @@ namespace TorsaVan
         {
             Form1098Data _1098_Detail = _1098.Process1098Details(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("RefundableCredits1098");
             ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -2051,7 +2049,7 @@ namespace TorsaVan
         {
             Form1098EData _1098E_Detail = _1098e.Process1098EDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("RefundableCredits1098E");
             ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -2084,7 +2082,7 @@ namespace TorsaVan
         {
             Form1098TData _1098T_Detail = _1098t.Process1098TDetails(strCompanyID, current1099, incorrectFormFiled, incorrectFrmtoRcpnt, ref m_err);
 
-            Form1099GenericData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
+            GenericFormData _1099_GenericData = generic.ProcessGenericData(strCompanyID, current1099, ref m_err);
 
             xmlWriter.WriteStartElement("RefundableCredits1098T");
             ComposeGeneralFrmDetails(ref xmlWriter, _1099_GenericData);
@@ -2109,14 +2107,14 @@ namespace TorsaVan
         public XML1099_Corrected()
         {
             strFileName = "";
-            m_issuerData = new _1099IssuerData();
-            m_transmitter = new _1099Transmitter();
-            validator = new Form1099Validator();
-            transmissionID = new _1099_UniqueTransmissionID();
+            m_issuerData = new IssuerData();
+            m_transmitter = new TransmitterInfo();
+            validator = new FormValidator();
+            transmissionID = new TransmissionIdGenerator();
             util = new XMLutil();
             pr = new PreparerInfo();
-            generic = new _1099Generic();
-            issuer = new _1099Issuer();
+            generic = new GenericFormProcessor();
+            issuer = new Issuer1099Processor();
             dU = new DataUtilities();
             // The summary list, the error list and the sent counter are created only here.
             // composeXML never clears them, so a second call on the same instance appends to the
@@ -2125,16 +2123,16 @@ namespace TorsaVan
             m_err = new List<ErrorUtilities>();
             totalFileSent = 0;
             _1099a = new Form1099AProcessor();
-            _1099b = new _1099B();
+            _1099b = new Form1099BProcessor();
             _1099c = new _1099C();
-            _1099div = new _1099DIV();
-            _1099int = new _1099INT();
-            _1099k = new _1099K();
-            _1099misc = new _1099MISC();
+            _1099div = new Dividend1099Processor();
+            _1099int = new Interest1099Processor();
+            _1099k = new Form1099KProcessor();
+            _1099misc = new Form1099Misc();
             _1099nec = new _1099NEC();
-            _1099oid = new _1099OID();
+            _1099oid = new Oid1099Processor();
             _1099q = new Form1099QProcessor();
-            _1099r = new _1099R();
+            _1099r = new Form1099RProcessor();
             _1099s = new _1099S();
             _1099sa = new Form1099SAProcessor();
             _1098 = new Form1098Processor();

@@ -14,7 +14,7 @@ namespace TorsaVan
         private string strCustomerId;
         private Form940Data data940;
         private int fileCounter;
-        private Preparer preaparer;
+        private PreparerInfo preaparer;
         private string strNameControl;
         public string strTaxYear;
         public XML940()
@@ -30,7 +30,7 @@ namespace TorsaVan
         /// loose files. The random value is shared by every file name and the zip in one run, so
         /// files of the same run group together while separate runs do not collide.
         /// </summary>
-        public override List<ErrorUtilities> composeXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, ref string strFile, Preparer pr, ref List<string> validComp, string nameControl)
+        public override List<ErrorUtilities> composeXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, ref string strFile, PreparerInfo pr, ref List<string> validComp, string nameControl)
         {
             strNameControl = nameControl;
             List<Form940Data> lstData;

@@ -17,7 +17,7 @@ namespace TorsaVan
         string strCustomerId;
         Form941Data data941;
         int fileCounter;
-        Preparer preaparer;
+        PreparerInfo preaparer;
         string rYear;
         int curQTR;
         string _namecontrol;
@@ -39,7 +39,7 @@ namespace TorsaVan
         /// one bundle and returns every validation error found. strFile is set only when at least
         /// one return is valid. validComp is always replaced.
         /// </summary>
-        public override List<ErrorUtilities> composeXML(string strQtr ,string strYear, string strTransmitterID ,List<string> lstEmpList, ref string strFile, Preparer pr, ref List<string> validComp, string nameControl)
+        public override List<ErrorUtilities> composeXML(string strQtr ,string strYear, string strTransmitterID ,List<string> lstEmpList, ref string strFile, PreparerInfo pr, ref List<string> validComp, string nameControl)
         {
             List<ErrorUtilities> err = new List<ErrorUtilities>();
             rYear = strYear;

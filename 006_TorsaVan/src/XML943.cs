@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using System.Text;
 using System.Security.Cryptography;
 
-using C1.C1Zip;
 using TorsaVan;
 using System.Xml;
 using System.Security;
@@ -26,7 +25,7 @@ namespace TorsaVan
             string strZipFileName;
 
             private Form943Data data943;
-            Preparer preaparer;
+            PreparerInfo preaparer;
 
             List<_943ScheduleA> scheduleADataList;
 
@@ -106,7 +105,7 @@ namespace TorsaVan
 
         public override List<ErrorUtilities> composeXML(string strQtr, string strYear,
             string strTransmitterID, List<string> lstEmpList, ref string strFile,
-            Preparer pr, ref List<string> validComp, string nameControl)
+            PreparerInfo pr, ref List<string> validComp, string nameControl)
         {
             List<Form943Data> lst943Data = new List<Form943Data>();
             Form943Builder file943 = new Form943Builder();

@@ -4,8 +4,6 @@ using System.Windows.Forms;
 
 using System.Net.Sockets;
 using System.IO;
-using AME;
-using ELLADEX;
 using WELSANOR;
 using System.Linq;
 using System.Xml;
@@ -35,7 +33,7 @@ namespace TorsaVan
         /// <summary>
         /// Compose the XML File with the data that is read from the database
         /// </summary>
-        public override List<ErrorUtilities> composeXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, ref string strFile, Preparer pr, ref List<string> validComp, string nameControl)
+        public override List<ErrorUtilities> composeXML(string strQtr, string strYear, string strTransmitterID, List<string> lstEmpList, ref string strFile, PreparerInfo pr, ref List<string> validComp, string nameControl)
         {
             CA ReadData = new CA();
             FileUtilities FileUtil = new FileUtilities();

@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using System.Collections.Generic;
 using System.IO;
 using System.Text;
-using C1.C1Zip;
 namespace TorsaVan
 {
     class XMLCADE7:XMLutilities
@@ -26,7 +25,7 @@ namespace TorsaVan
             
             reg.readCustomerId(ref strCustomerId);
         }
-        public override List<ErrorUtilities> composeXML(string strQtr, string strYear, string strTransmitterID, List<String> lstEmpList, ref string strFile, Preparer pr, ref List<string> validComp, string nameControl)
+        public override List<ErrorUtilities> composeXML(string strQtr, string strYear, string strTransmitterID, List<String> lstEmpList, ref string strFile, PreparerInfo pr, ref List<string> validComp, string nameControl)
         {
             List<CAdataDE7> list_of_DE_7_Companies=new List<CAdataDE7>();
             CADE7 reader = new CADE7();

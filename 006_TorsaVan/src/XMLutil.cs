@@ -907,9 +907,10 @@ namespace TorsaVan
 
                         if (navigated)
                         {
-                            // Tag codes 3, 5, 9 and 15 have no case here, so text after
-                            // ContactName, AddressLine1Txt, USZIPCd or EIN is dropped. The flag
-                            // for those tags stays set until a later tag changes the code.
+                            // Tag codes 2, 4, 6 and 10 have no case here, so text after
+                            // BusinessNameLine1Txt, Location, AddressLine2Txt or ContactTitle is
+                            // dropped. The flag for those tags stays set until a later tag changes
+                            // the code.
                             if (count == 1)
                             {
                                 returnInfo.PreparerBusinessName = reader.Value;
@@ -917,7 +918,7 @@ namespace TorsaVan
                                 count = 0;
                             }
 
-                            if (count == 2)
+                            if (count == 3)
                             {
                                 returnInfo.PreparerContactName = reader.Value;
                                 navigated = false;
@@ -931,21 +932,21 @@ namespace TorsaVan
                                 count = 0;
                             }
 
-                            if (count == 10)
+                            if (count == 11)
                             {
                                 returnInfo.PreparerPhoneNumber = reader.Value;
                                 navigated = false;
                                 count = 0;
                             }
 
-                            if (count == 11)
+                            if (count == 12)
                             {
                                 returnInfo.PreparerFaxNumer = reader.Value;
                                 navigated = false;
                                 count = 0;
                             }
 
-                            if (count == 12)
+                            if (count == 13)
                             {
                                 returnInfo.PreparerEmail = reader.Value;
                                 navigated = false;
@@ -959,35 +960,35 @@ namespace TorsaVan
                                 count = 0;
                             }
 
-                            if (count == 13)
+                            if (count == 15)
                             {
                                 returnInfo.Federalid = reader.Value;
                                 navigated = false;
                                 count = 0;
                             }
 
-                            if (count == 4)
+                            if (count == 5)
                             {
                                 returnInfo.PreparerAddress = reader.Value;
                                 navigated = false;
                                 count = 0;
                             }
 
-                            if (count == 6)
+                            if (count == 7)
                             {
                                 returnInfo.PreparerCity = reader.Value;
                                 navigated = false;
                                 count = 0;
                             }
 
-                            if (count == 7)
+                            if (count == 8)
                             {
                                 returnInfo.PreparerState = reader.Value;
                                 navigated = false;
                                 count = 0;
                             }
 
-                            if (count == 8)
+                            if (count == 9)
                             {
                                 returnInfo.PreparerZip = reader.Value;
                                 navigated = false;

@@ -48,11 +48,11 @@ namespace TorsaVan
         public string e1099B_DetailBarterAmt;
         /// <summary>
         /// The state totals use _1099BStateData, but the detail rows use the shared
-        /// Form1099StateData. The constructor leaves both lists null, so a caller must assign them
+        /// Form1099StateEntry. The constructor leaves both lists null, so a caller must assign them
         /// before adding to them.
         /// </summary>
         public List<_1099BStateData> e1099B_TotalStateList;
-        public List<Form1099StateData> e1099B_DetailsStateList;
+        public List<Form1099StateEntry> e1099B_DetailsStateList;
         public _1099Bdata()
         {
 

@@ -17,24 +17,24 @@ namespace TorsaVan
 
         // Objects
         public _1099Cdata data;
-        public Form1099GenericData genData;
-        public List<Form1099StateData> state_list;
+        public GenericFormData genData;
+        public List<Form1099StateEntry> state_list;
 
         private MainSecurityManager amdDal;
         private PublicVariables pb;
         private DataUtilities dU;
-        private Form1099Validator validator;
+        private FormValidator validator;
 
 
         public _1099C()
         {
             data = new _1099Cdata();
-            genData = new Form1099GenericData();
-            state_list = new List<Form1099StateData>();
+            genData = new GenericFormData();
+            state_list = new List<Form1099StateEntry>();
             amdDal = new MainSecurityManager();
             pb = new PublicVariables();
             dU = new DataUtilities();
-            validator = new Form1099Validator();
+            validator = new FormValidator();
 
         }
 
@@ -120,7 +120,7 @@ namespace TorsaVan
 
         }
 
-        public Main1099 Process1099CCorrectedEntry(string companyID, string taxYr, _1099CorrectedGrid selectedFile)
+        public Main1099 Process1099CCorrectedEntry(string companyID, string taxYr, CorrectedEntryGrid selectedFile)
         {
             Main1099 current1099 = dU.getCorrectedEntry(companyID, taxYr, selectedFile.idVendor, PublicVariables.FORM_TYP_1099C);
 

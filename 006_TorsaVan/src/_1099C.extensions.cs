@@ -3,7 +3,6 @@ using System.Data;
 using System.Data.Linq;
 using System.Collections.Generic;
 using System.Windows.Forms;
-using C1.C1Zip;
 using WelsaNor;
 using System.Linq;
 

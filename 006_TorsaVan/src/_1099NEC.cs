@@ -13,13 +13,13 @@ namespace TorsaVan
     /// </summary>
     class _1099NEC
     {
-        public Int1099Data data = new Int1099Data();
-        public Form1099GenericData genData = new Form1099GenericData();
+        public Form1099IntRecord data = new Form1099IntRecord();
+        public GenericFormData genData = new GenericFormData();
         public List<Form1099StateEntry> state_list = new List<Form1099StateEntry>();
         MainSecurityManager amdDal = new MainSecurityManager();
         PublicVariables pb = new PublicVariables();
         DataUtilities dU = new DataUtilities();
-        Form1099Validator validator = new Form1099Validator();
+        FormValidator validator = new FormValidator();
 
         /// <summary>
         /// Loads every record of form type "1099-NEC" for the company and year; dontIncludeUnder is

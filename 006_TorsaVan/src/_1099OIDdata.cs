@@ -38,10 +38,10 @@ namespace TorsaVan
         public string e1099OID_DetailBondPremiumAmt;
         public string e1099OID_DetailTaxExemptOIDAmt;
         /// <summary>
-        /// Per-recipient state details use the shared Form1099StateData shape, while state totals
+        /// Per-recipient state details use the shared Form1099StateEntry shape, while state totals
         /// use the OID-specific type.
         /// </summary>
-        public List<Form1099StateData> e1099OID_StateDetailsList;
+        public List<Form1099StateEntry> e1099OID_StateDetailsList;
         public List<_1099OIDStateData> e1099OID_StateTotalList;
     }
 }

@@ -12,8 +12,8 @@ namespace TorsaVan
         private string tax_Year = "";
         private string companyID = "";
         public _1099PATRdata data = new _1099PATRdata();
-        public Form1099GenericData genData = new Form1099GenericData();
-        public List<Form1099StateData> state_list = new List<Form1099StateData>();
+        public GenericFormData genData = new GenericFormData();
+        public List<Form1099StateEntry> state_list = new List<Form1099StateEntry>();
         /// <summary>
         /// Shared by every detail call and never cleared here, so validation errors accumulate
         /// across all records this instance processes.
@@ -22,7 +22,7 @@ namespace TorsaVan
         private WELSANOR.MainSecurityManager amdDal = new WELSANOR.MainSecurityManager();
         private PublicVariables pb = new PublicVariables();
         private DataUtilities dU = new DataUtilities();
-        private Form1099Validator validator = new Form1099Validator();
+        private FormValidator validator = new FormValidator();
 
         /// <summary>
         /// Remembers the company and year on this instance and loads only records of form type

@@ -8,18 +8,18 @@ namespace TorsaVan
 {
     /// <summary>
     /// Builds real-estate sale return data for one company and tax year; every method returns a
-    /// fresh _1099Sdata and leaves the public data field untouched.
+    /// fresh Form1099SData and leaves the public data field untouched.
     /// </summary>
     class _1099S
     {
-        public _1099Sdata data = new _1099Sdata();
-        public Form1099GenericData genData = new Form1099GenericData();
+        public Form1099SData data = new Form1099SData();
+        public GenericFormData genData = new GenericFormData();
         public List<Form1099StateEntry> state_list = new List<Form1099StateEntry>();
 
         private MainSecurityManager amdDal = new MainSecurityManager();
         private PublicVariables pb = new PublicVariables();
         private DataUtilities dU = new DataUtilities();
-        private Form1099Validator validator = new Form1099Validator();
+        private FormValidator validator = new FormValidator();
         /// <summary>
         /// Returns the rows loaded for form type "1099-S"; the list created on the line above is
         /// replaced by that result.
@@ -35,9 +35,9 @@ namespace TorsaVan
         /// Sums each amount over all given records and formats it with N2 under the current
         /// culture; an empty list gives a zero total.
         /// </summary>
-        public _1099Sdata Process1099STotalGrp(List<Main1099> current1099)
+        public Form1099SData Process1099STotalGrp(List<Main1099> current1099)
         {
-            _1099Sdata data = new _1099Sdata();
+            Form1099SData data = new Form1099SData();
             // Unparsable values count as 0 and record no error, so "1234.5", "abc" and "" sum to
             // "1,234.50" under en-US.
             data.e1099S_TotalGrossProceedsAmt = current1099.Select(i => decimal.TryParse(i.Field2, out var value) ? value : 0).Sum().ToString("N2");
@@ -51,9 +51,9 @@ namespace TorsaVan
         /// Builds one recipient's detail; amount problems and an unusable closing date are appended
         /// to errorlist rather than thrown.
         /// </summary>
-        public _1099Sdata Process1099SDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)
+        public Form1099SData Process1099SDetails(string companyID, Main1099 current1099, ref List<ErrorUtilities> errorlist)
         {
-            _1099Sdata data = new _1099Sdata();
+            Form1099SData data = new Form1099SData();
             Vendor vendor = dU.getVendorInfo(companyID, current1099.VendorID);
             if (current1099.Field1 != "")
             {
@@ -127,10 +127,10 @@ namespace TorsaVan
         /// Per-record totals; for corrected filings every total is forced to "0.00" and no amount
         /// is validated.
         /// </summary>
-        public _1099Sdata Process1099STotalGrp(string companyID, Main1099 current1099, Boolean incorrectFormFiled
+        public Form1099SData Process1099STotalGrp(string companyID, Main1099 current1099, Boolean incorrectFormFiled
                                                , Boolean incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
         {
-            _1099Sdata data = new _1099Sdata();
+            Form1099SData data = new Form1099SData();
             if (incorrectFormFiled || incorrectFrmtoRcpnt
                 )
             {
@@ -152,10 +152,10 @@ namespace TorsaVan
         /// <summary>
         /// Per-record detail that honours the corrected-filing flags.
         /// </summary>
-        public _1099Sdata Process1099SDetails(string companyID, Main1099 current1099, Boolean incorrectFormFiled
+        public Form1099SData Process1099SDetails(string companyID, Main1099 current1099, Boolean incorrectFormFiled
                                               , Boolean incorrectFrmtoRcpnt, ref List<ErrorUtilities> errorlist)
         {
-            _1099Sdata data = new _1099Sdata();
+            Form1099SData data = new Form1099SData();
             Vendor vendor = dU.getVendorInfo(companyID, current1099.VendorID);
             // For a corrected filing only the amounts and indicators are set, to "0.00" and "";
             // closing date, address, acquired date and digital-asset fields stay unset, and no

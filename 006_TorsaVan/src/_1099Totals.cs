@@ -23,7 +23,7 @@ namespace TorsaVan
         public Form1099NecData data1099NEC = new Form1099NecData();
         public OidFormData data1099OID = new OidFormData();
         public Patronage1099Data data1099PATR = new Patronage1099Data();
-        public Form1099QRecord data1099Q = new Form1099QRecord();
+        public Form1099QData data1099Q = new Form1099QData();
         public Form1099RData data1099R = new Form1099RData();
         public Form1099SData data1099S = new Form1099SData();
         public Form1099SAData data1099SA = new Form1099SAData();

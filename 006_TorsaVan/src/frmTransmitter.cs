@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
-using EfilingCA_DAL.DAL;
 using System.Linq;
 using System.Data.Linq;
 
@@ -32,7 +31,7 @@ namespace TorsaVan
         private string m_Year;
         private string m_State;
         public string strReportType;
-        private Preparer pr = new Preparer();
+        private PreparerInfo pr = new PreparerInfo();
         private DataUtilities data = new DataUtilities();
         /// <summary>
         /// Static, so every instance of this form shares it. The constructor resets it to zero. The
@@ -995,7 +994,7 @@ namespace TorsaVan
             Calc calc = new Calc();
             StringUtilities stu = new StringUtilities();
             string strEIN = "";
-            strEIN = calc.getStateWithholdingAccount(strCompId, m_Year);
+            strEIN = calc.getStateWithholdingAccount(strCompId, m_State);
             if (strEIN == null) strEIN = "";
             // Dashes and runs of exactly five spaces are removed. For example "12-3456" becomes
             // "123456", and "123     456" becomes "123456".
@@ -1019,7 +1018,7 @@ namespace TorsaVan
             Calc calc = new Calc();
             StringUtilities stu = new StringUtilities();
             string strEIN = "";
-            strEIN = calc.getStateWithholdingAccount(cmbCompanyID.SelectedItem.ToString(), m_Year);
+            strEIN = calc.getStateWithholdingAccount(cmbCompanyID.SelectedItem.ToString(), m_State);
             // A missing account becomes an empty string, so Replace and IsValidNumeric never see
             // null.
             if (strEIN == null) strEIN = "";
@@ -1070,7 +1069,7 @@ namespace TorsaVan
             Calc calc = new Calc();
             StringUtilities stu = new StringUtilities();
             string strEIN = "";
-            strEIN = calc.getStateWithholdingAccount(cmbCompanyID.SelectedItem.ToString(), m_Year);
+            strEIN = calc.getStateWithholdingAccount(cmbCompanyID.SelectedItem.ToString(), m_State);
             if (strEIN == null) strEIN = "";
             strEIN = strEIN.Replace("-", "");
             strEIN = strEIN.Replace("     ", "");
