@@ -142,7 +142,7 @@ namespace C1.Win.C1Ribbon
             if (labelWidth > 0)
             {
                 l.AutoSize = false;
-                l.Width = labelWidth;
+                l.Size = new Size(labelWidth, l.PreferredHeight);
             }
         }
 
@@ -167,7 +167,11 @@ namespace C1.Win.C1Ribbon
         {
             if (view is ToolStripItem t)
             {
-                t.Available = visible;
+                if (t.Available != visible)
+                {
+                    t.Available = visible;
+                    t.Owner?.PerformLayout();
+                }
                 t.Enabled = enabled;
             }
             else if (view is Control c)
@@ -603,7 +607,9 @@ namespace C1.Win.C1Ribbon
         internal override void Apply(object view)
         {
             base.Apply(view);
-            ApplyLook((ToolStripItem)view);
+            var t = (ToolStripItem)view;
+            ApplyLook(t);
+            t.Available = Visible && (t.Image != null || t.Text.Length > 0);
         }
     }
 
@@ -844,7 +850,7 @@ namespace C1.Win.C1Ribbon
             number.Value = value;
             if (font != null) number.Font = font;
             if (!foreColorTextBox.IsEmpty) number.ForeColor = foreColorTextBox;
-            number.Width = TextRenderer.MeasureText(maximum.ToString("0", CultureInfo.InvariantCulture), number.Font).Width + 30;
+            number.Width = Math.Max(60, TextRenderer.MeasureText(maximum.ToString("0", CultureInfo.InvariantCulture), number.Font).Width + 40);
             syncing = false;
             ApplyLabel((Label)box.Controls[0], label, labelWidth, font);
         }
