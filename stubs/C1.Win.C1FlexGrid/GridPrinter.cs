@@ -79,7 +79,7 @@ namespace C1.Win.C1FlexGrid
             {
                 if (_document != null) return _document;
                 _document = new PrintDocument();
-                _document.BeginPrint += (s, e) => { _nextRow = 0; _page = 0; _pages = CountPages(); };
+                _document.BeginPrint += (s, e) => { _nextRow = 0; _page = 0; };
                 _document.PrintPage += PrintPage;
                 return _document;
             }
@@ -122,9 +122,9 @@ namespace C1.Win.C1FlexGrid
             return h;
         }
 
-        private int CountPages()
+        private int CountPages(Rectangle area)
         {
-            float body = BodyHeight(PrintDocument.DefaultPageSettings.Bounds.Width > 0 ? MarginBounds(PrintDocument.DefaultPageSettings) : new Rectangle(0, 0, 750, 1000));
+            float body = BodyHeight(area);
             int pages = 1;
             float used = 0;
             foreach (int r in PrintedRows())
@@ -135,17 +135,11 @@ namespace C1.Win.C1FlexGrid
             return pages;
         }
 
-        private static Rectangle MarginBounds(PageSettings ps)
-        {
-            Rectangle b = ps.Bounds;
-            Margins m = ps.Margins;
-            return new Rectangle(b.Left + m.Left, b.Top + m.Top, b.Width - m.Left - m.Right, b.Height - m.Top - m.Bottom);
-        }
-
         private void PrintPage(object sender, PrintPageEventArgs e)
         {
             Graphics g = e.Graphics;
             Rectangle area = e.MarginBounds;
+            if (_page == 0) _pages = CountPages(area);
             _page++;
             float y = area.Top;
             DrawBand(g, Header, HeaderFont, area, ref y);

@@ -262,7 +262,7 @@ namespace C1.Win.C1FlexGrid
     public abstract class RowColCollection
     {
         internal C1FlexGrid _grid;
-        private int _fixed;
+        internal int _fixed;
         private int _frozen;
         private int _defaultSize;
 
@@ -318,6 +318,7 @@ namespace C1.Win.C1FlexGrid
                 value = Math.Max(0, value);
                 if (value == _list.Count) return;
                 _grid.FinishEditing(true);
+                if (_fixed > value) _fixed = value;
                 while (_list.Count > value) { var r = _list[_list.Count - 1]; r._index = -1; r._grid = null; _list.RemoveAt(_list.Count - 1); }
                 while (_list.Count < value) { var r = new Row(_grid) { _index = _list.Count }; _list.Add(r); }
                 _grid.RowsChanged();
@@ -441,6 +442,7 @@ namespace C1.Win.C1FlexGrid
                 value = Math.Max(0, value);
                 if (value == _list.Count) return;
                 _grid.FinishEditing(true);
+                if (_fixed > value) _fixed = value;
                 while (_list.Count > value) { var c = _list[_list.Count - 1]; c._index = -1; _list.RemoveAt(_list.Count - 1); }
                 while (_list.Count < value) _list.Add(new Column(_grid) { _index = _list.Count });
                 _grid.ColsChanged();
