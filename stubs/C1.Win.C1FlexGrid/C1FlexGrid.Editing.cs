@@ -124,6 +124,12 @@ namespace C1.Win.C1FlexGrid
             else if (editor is ComboBox cb)
             {
                 if (initialText != null && cb.DropDownStyle == ComboBoxStyle.DropDown) { cb.Text = initialText; cb.SelectionStart = cb.Text.Length; }
+                else if (initialText != null)
+                {
+                    // a typed key picks the first item that starts with it
+                    for (int i = 0; i < cb.Items.Count; i++)
+                        if (Convert.ToString(cb.Items[i]).StartsWith(initialText, StringComparison.CurrentCultureIgnoreCase)) { cb.SelectedIndex = i; _comboPicked = true; break; }
+                }
                 if (dropDown) cb.DroppedDown = true;
             }
             Invalidate();
