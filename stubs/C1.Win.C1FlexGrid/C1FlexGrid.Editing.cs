@@ -66,9 +66,9 @@ namespace C1.Win.C1FlexGrid
             {
                 editor = c.Editor;
                 _editorIsOwn = false;
-                if (editor.Parent != this) Controls.Add(editor);
+                AdoptEditor(editor);
                 editor.Text = GetDataDisplay(row, col);
-                editor.KeyDown += Editor_KeyDown;
+                editor.KeyUp += CustomEditor_KeyUp;
                 editor.Leave += Editor_Leave;
             }
             else if (c.DataMap != null || !string.IsNullOrEmpty(c.ComboList))
@@ -116,7 +116,7 @@ namespace C1.Win.C1FlexGrid
             SetupEditor?.Invoke(this, new RowColEventArgs(row, col));
             if (_editor != editor) return false;
             editor.Focus();
-            if (editor is TextBox t)
+            if (editor is TextBoxBase t)
             {
                 if (initialText != null) { t.Text = initialText; t.SelectionStart = t.Text.Length; }
                 else t.SelectAll();
@@ -254,11 +254,35 @@ namespace C1.Win.C1FlexGrid
             if (ed == null) return;
             if (!_editorIsOwn)
             {
-                ed.KeyDown -= Editor_KeyDown;
+                ed.KeyUp -= CustomEditor_KeyUp;
                 ed.Leave -= Editor_Leave;
             }
             ed.Visible = false;
             Invalidate();
+        }
+
+        /// <summary>Hosts a column's own editor control in the grid, hidden until a cell is edited.</summary>
+        internal void AdoptEditor(Control editor)
+        {
+            if (editor == null || editor.Parent == this) return;
+            if (editor != _editor) editor.Visible = false;
+            Controls.Add(editor);
+        }
+
+        /// <summary>Enter and Escape in a column's own editor act once the control has had them (a
+        /// combo first takes Enter to pick its item).</summary>
+        private void CustomEditor_KeyUp(object sender, KeyEventArgs e)
+        {
+            if (sender != _editor) return;
+            if (e.KeyCode == Keys.Enter)
+            {
+                if (FinishEditing(false)) KeyAction(KeyActionEnter, false);
+            }
+            else if (e.KeyCode == Keys.Escape)
+            {
+                FinishEditing(true);
+                Focus();
+            }
         }
 
         private void Editor_Leave(object sender, EventArgs e)
@@ -312,7 +336,7 @@ namespace C1.Win.C1FlexGrid
         protected override bool ProcessDialogKey(Keys keyData)
         {
             Keys key = keyData & Keys.KeyCode;
-            if (_editor != null && (key == Keys.Tab || key == Keys.Enter || key == Keys.Escape) && (keyData & (Keys.Control | Keys.Alt)) == 0)
+            if (_editor != null && (key == Keys.Tab || (_editorIsOwn && (key == Keys.Enter || key == Keys.Escape))) && (keyData & (Keys.Control | Keys.Alt)) == 0)
             {
                 Editor_KeyDown(_editor, new KeyEventArgs(keyData));
                 return true;

@@ -521,6 +521,8 @@ namespace C1.Win.C1FlexGrid
         /// <summary>Moves the cursor and selection, raising the cell events when the current cell changes.</summary>
         internal bool MoveTo(int row, int col, int rowSel, int colSel, bool raiseEvents, bool collapseSelection)
         {
+            // an open editor is closed first: committing a new row (AllowAddNew) can add the row moved to
+            if (_editor != null && (row != _editRow || col != _editCol) && !FinishEditing(false)) return false;
             int rowCount = _rows.Count, colCount = _cols.Count;
             if (row >= rowCount) row = rowCount - 1;
             if (col >= colCount) col = colCount - 1;
@@ -542,7 +544,6 @@ namespace C1.Win.C1FlexGrid
             bool cellChanges = row != _row || col != _col;
             if (cellChanges)
             {
-                if (!FinishEditing(false)) return false;
                 if (raiseEvents)
                 {
                     var before = new RangeEventArgs(oldRange, new CellRange(this, row, col, rowSel, colSel));

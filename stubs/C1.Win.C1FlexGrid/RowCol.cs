@@ -214,8 +214,15 @@ namespace C1.Win.C1FlexGrid
             set { _dataMap = value; _grid?.Invalidate(); }
         }
 
-        /// <summary>A control used to edit the column's cells instead of the built-in text box.</summary>
-        public Control Editor { get; set; }
+        private Control _editor;
+
+        /// <summary>A control used to edit the column's cells instead of the built-in text box; the
+        /// grid hosts it (hidden) and shows it over the cell being edited.</summary>
+        public Control Editor
+        {
+            get => _editor;
+            set { _editor = value; _grid?.AdoptEditor(value); }
+        }
 
         /// <summary>"a|b|c": the choices offered by a drop-down list when editing.</summary>
         public string ComboList { get; set; }
