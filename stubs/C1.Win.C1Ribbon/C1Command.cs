@@ -113,7 +113,7 @@ namespace C1.Win.C1Command
 
     public class CommandClickEventArgs : EventArgs
     {
-        public CommandClickEventArgs(C1Command command) { Command = command; }
+        internal CommandClickEventArgs(C1Command command) { Command = command; }
 
         /// <summary>The command that was chosen.</summary>
         public C1Command Command { get; }
