@@ -3,7 +3,7 @@
 // StringResources.XmlStringTable). The tables are not part of the code; each lookup returns its
 // key as text, for example eHJNYN113(113) gives "113". Nothing is decoded.
 
-namespace StringTable
+public static partial class StringTable
 {
     public static class LabelStrings
     {

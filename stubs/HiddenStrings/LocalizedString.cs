@@ -1,0 +1,56 @@
+// Stand-in for the string-hiding helper LocalizedString.String<key>, which is not in the repo: each call returns its key as text ("113" for 113) and decodes nothing.
+public static class LocalizedString
+{
+    public static string String133918 => "133918";
+    public static string String133962 => "133962";
+    public static string String133982 => "133982";
+    public static string String133996 => "133996";
+    public static string String134040 => "134040";
+    public static string String134056 => "134056";
+    public static string String134088 => "134088";
+    public static string String134132 => "134132";
+    public static string String134152 => "134152";
+    public static string String134196 => "134196";
+    public static string String134212 => "134212";
+    public static string String134232 => "134232";
+    public static string String134276 => "134276";
+    public static string String134300 => "134300";
+    public static string String134344 => "134344";
+    public static string String134360 => "134360";
+    public static string String134384 => "134384";
+    public static string String134428 => "134428";
+    public static string String134448 => "134448";
+    public static string String134462 => "134462";
+    public static string String134484 => "134484";
+    public static string String134528 => "134528";
+    public static string String134576 => "134576";
+    public static string String134610 => "134610";
+    public static string String134660 => "134660";
+    public static string String134704 => "134704";
+    public static string String134752 => "134752";
+    public static string String134786 => "134786";
+    public static string String134836 => "134836";
+    public static string String134880 => "134880";
+    public static string String134910 => "134910";
+    public static string String134956 => "134956";
+    public static string String135000 => "135000";
+    public static string String135044 => "135044";
+    public static string String135080 => "135080";
+    public static string String135148 => "135148";
+    public static string String135162 => "135162";
+    public static string String135168 => "135168";
+    public static string String135174 => "135174";
+    public static string String135180 => "135180";
+    public static string String135186 => "135186";
+    public static string String135192 => "135192";
+    public static string String135198 => "135198";
+    public static string String135206 => "135206";
+    public static string String135214 => "135214";
+    public static string String135222 => "135222";
+    public static string String135236 => "135236";
+    public static string String135250 => "135250";
+    public static string String135264 => "135264";
+    public static string String135278 => "135278";
+    public static string String135286 => "135286";
+    public static string String135300 => "135300";
+}
