@@ -186,20 +186,14 @@ namespace C1.Win.C1FlexGrid
                 }
                 catch (Exception) { text = ""; }
                 var sf = new StringFormat { LineAlignment = StringAlignment.Center, Trimming = StringTrimming.EllipsisCharacter, FormatFlags = StringFormatFlags.NoWrap };
-                object v = header ? null : SafeData(r, c);
-                TextAlignEnum align = _grid.Cols[c].TextAlign;
-                if (align == TextAlignEnum.RightCenter || (align == TextAlignEnum.GeneralCenter && v != null && C1FlexGrid.IsNumeric(v.GetType()))) sf.Alignment = StringAlignment.Far;
+                TextAlignEnum align = header || c < _grid.Cols.Fixed ? TextAlignEnum.LeftCenter : _grid.ResolveAlign(r, c);
+                if (align == TextAlignEnum.RightCenter) sf.Alignment = StringAlignment.Far;
                 else if (align == TextAlignEnum.CenterCenter) sf.Alignment = StringAlignment.Center;
                 g.DrawString(text ?? "", rowFont, Brushes.Black, RectangleF.Inflate(rect, -2, 0), sf);
                 g.DrawRectangle(Pens.Silver, rect.X, rect.Y, rect.Width, rect.Height);
                 x += w;
             }
             return y + h;
-        }
-
-        private object SafeData(int r, int c)
-        {
-            try { return _grid.GetData(r, c); } catch (Exception) { return null; }
         }
 
         /// <summary>Draws "left\tcenter\tright" text; {0} is the page number and {1} the page count.</summary>
