@@ -162,7 +162,8 @@ namespace System.Data.SqlServerCe
 
         internal static SqliteConnection OpenSqlite(string path)
         {
-            var builder = new SqliteConnectionStringBuilder { DataSource = path, Version = 3, Pooling = false };
+            // "Journal Mode=Default" keeps Mono.Data.Sqlite from setting its own journal mode at each open.
+            var builder = new DbConnectionStringBuilder { ["Data Source"] = path, ["Version"] = "3", ["Pooling"] = "False", ["Journal Mode"] = "Default" };
             var connection = new SqliteConnection(builder.ConnectionString);
             SqlCeFunctions.EnsureRegistered();
             try
@@ -171,8 +172,13 @@ namespace System.Data.SqlServerCe
                 using (var pragma = connection.CreateCommand())
                 {
                     // Readers don't hold up writers on other connections (SQL CE locks rows, not the file).
-                    pragma.CommandText = "PRAGMA journal_mode=WAL";
-                    pragma.ExecuteNonQuery();
+                    // (Set once, when the file is made; asking again while another connection reads would fail.)
+                    pragma.CommandText = "PRAGMA journal_mode";
+                    if (!"wal".Equals(pragma.ExecuteScalar() as string, StringComparison.OrdinalIgnoreCase))
+                    {
+                        pragma.CommandText = "PRAGMA journal_mode=WAL";
+                        pragma.ExecuteNonQuery();
+                    }
                 }
             }
             catch (SqliteException e)

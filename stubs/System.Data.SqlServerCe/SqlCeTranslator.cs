@@ -685,7 +685,7 @@ namespace System.Data.SqlServerCe
                 items.RemoveRange(a, n);
                 if (alias != null) items = ReplaceAlias(items, alias, query);
                 if (cross) items = AddCondition(items, new List<Tok> { Word("EXISTS"), Group(query.Items) });
-                a--;
+                a = -1;
             }
             return items;
         }

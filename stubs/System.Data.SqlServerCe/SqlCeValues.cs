@@ -10,8 +10,9 @@
 //                                   a value with a known scale is first rounded to it, as SQL CE does;
 //                                   values of up to 15 significant digits come back exactly
 //   float/real                   -> real
-//   datetime                     -> text "yyyy-MM-dd HH:mm:ss.FFFFFFF" (sorts and compares as dates,
-//                                   keeps every tick)
+//   datetime                     -> text "yyyy-MM-dd HH:mm:ss.FFF" (sorts and compares as dates),
+//                                   rounded to the millisecond (SQL CE keeps 1/300 s), so a date
+//                                   compared with a stored one is rounded the same way
 //   nvarchar/nchar/ntext         -> text (columns compare without regard to case, as in SQL CE)
 //   image/varbinary              -> blob
 //   uniqueidentifier             -> text
@@ -22,7 +23,7 @@ namespace System.Data.SqlServerCe
 {
     internal static class SqlCeValues
     {
-        internal const string DateFormat = "yyyy-MM-dd HH:mm:ss.FFFFFFF";
+        internal const string DateFormat = "yyyy-MM-dd HH:mm:ss.FFF";
 
         static readonly string[] DateFormats =
         {
@@ -65,7 +66,12 @@ namespace System.Data.SqlServerCe
             return Convert.ToString(value, CultureInfo.InvariantCulture);
         }
 
-        internal static string FormatDate(DateTime t) => t.ToString(DateFormat, CultureInfo.InvariantCulture);
+        internal static string FormatDate(DateTime t)
+        {
+            long ticks = (t.Ticks + TimeSpan.TicksPerMillisecond / 2) / TimeSpan.TicksPerMillisecond * TimeSpan.TicksPerMillisecond;
+            if (ticks > DateTime.MaxValue.Ticks) ticks -= TimeSpan.TicksPerMillisecond;
+            return new DateTime(ticks).ToString(DateFormat, CultureInfo.InvariantCulture);
+        }
 
         internal static DateTime ParseDate(object raw)
         {
