@@ -130,7 +130,9 @@ namespace C1.Win.C1FlexGrid
             foreach (PropertyDescriptor p in props)
             {
                 if (!p.IsBrowsable) continue;
-                if (typeof(IList).IsAssignableFrom(p.PropertyType) && p.PropertyType != typeof(string) && p.PropertyType != typeof(byte[])) continue;
+                // lists and related objects (associations of the data model) are not columns
+                Type pt = p.PropertyType;
+                if (!pt.IsValueType && pt != typeof(string) && pt != typeof(byte[]) && pt != typeof(object)) continue;
                 Column col = old.FirstOrDefault(c => !used.Contains(c) && c.Name != null && string.Equals(c.Name, p.Name, StringComparison.OrdinalIgnoreCase));
                 if (col == null)
                 {

@@ -435,6 +435,7 @@ namespace C1.Win.C1FlexGrid
             if (row < _rows.Fixed) return false;
             Column c = _cols._list[col];
             Row r = _rows._list[row];
+            if (r._subtotal) return false;
             Type t = r._bound && c._property != null ? c._property.PropertyType : c.DataType;
             if (t != null) return (Nullable.GetUnderlyingType(t) ?? t) == typeof(bool);
             return r.GetCell(c, false)?.Value is bool;
