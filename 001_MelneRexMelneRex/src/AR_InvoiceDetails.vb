@@ -15,6 +15,8 @@
 
         Private _Quantity As System.Nullable(Of Long)
 
+        Private _QtyDecimal As System.Nullable(Of Decimal)
+
         Private _UnitPrice As System.Nullable(Of Decimal)
 
         Private _Amount As System.Nullable(Of Decimal)
@@ -96,6 +98,23 @@
                     Me.SendPropertyChanging()
                     Me._Quantity = value
                     Me.SendPropertyChanged("Quantity")
+                End If
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The quantity with three decimal places, which the invoice and recurring-charge lines write.
+        ''' </summary>
+        <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_QtyDecimal", DbType:="Decimal(18,3)")>
+        Public Property QtyDecimal() As System.Nullable(Of Decimal)
+            Get
+                Return Me._QtyDecimal
+            End Get
+            Set(ByVal value As System.Nullable(Of Decimal))
+                If (Me._QtyDecimal.Equals(value) = False) Then
+                    Me.SendPropertyChanging()
+                    Me._QtyDecimal = value
+                    Me.SendPropertyChanged("QtyDecimal")
                 End If
             End Set
         End Property

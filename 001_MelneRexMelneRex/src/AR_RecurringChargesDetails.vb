@@ -21,6 +21,8 @@ Public Class AR_RecurringChargesDetails
     Private _Description As String
     
     Private _Quantity As System.Nullable(Of Long)
+
+    Private _QtyDecimal As System.Nullable(Of Decimal)
     
     Private _UnitPrice As System.Nullable(Of Decimal)
     
@@ -119,6 +121,23 @@ Public Class AR_RecurringChargesDetails
                 Me.SendPropertyChanging
                 Me._Quantity = value
                 Me.SendPropertyChanged("Quantity")
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' The quantity with three decimal places, copied to the invoice line when the charge is posted.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_QtyDecimal", DbType:="Decimal(18,3)")>  _
+    Public Property QtyDecimal() As System.Nullable(Of Decimal)
+        Get
+            Return Me._QtyDecimal
+        End Get
+        Set
+            If (Me._QtyDecimal.Equals(value) = false) Then
+                Me.SendPropertyChanging
+                Me._QtyDecimal = value
+                Me.SendPropertyChanged("QtyDecimal")
             End If
         End Set
     End Property

@@ -9,6 +9,9 @@
 <Global.System.Data.Linq.Mapping.TableAttribute()> _
 Public Class GL_Ledger
     Implements INotifyPropertyChanging, INotifyPropertyChanged
+    
+    ''' <summary>The table's name, for code that writes to it in bulk.</summary>
+    Public Const TableName As String = "GL_Ledger"
 
     ''' <summary>
     ''' One shared instance with an empty property name is reused for every changing notification.

@@ -3,6 +3,9 @@
 Partial Public Class GL_LedgerDetails
 	Implements System.ComponentModel.INotifyPropertyChanging, System.ComponentModel.INotifyPropertyChanged
 	
+	''' <summary>The table's name, for code that writes to it in bulk.</summary>
+	Public Const TableName As String = "GL_LedgerDetails"
+	
 	''' <summary>
 	''' One shared args object with an empty property name serves every instance and property,
 	''' so handlers of PropertyChanging cannot tell from it which property is about to change.

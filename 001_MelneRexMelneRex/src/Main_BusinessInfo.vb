@@ -29,6 +29,8 @@ Public Class Main_BusinessInfo
     
     Private _ActiveCompany As System.Nullable(Of Boolean)
     
+    Private _Status As System.Nullable(Of Boolean)
+    
     Private _CreateDate As System.Nullable(Of Date)
     
     Private _ChangedDate As System.Nullable(Of Date)
@@ -195,6 +197,23 @@ Public Class Main_BusinessInfo
                 Me.SendPropertyChanging()
                 Me._ActiveCompany = value
                 Me.SendPropertyChanged("ActiveCompany")
+            End If
+        End Set
+    End Property
+    
+    ''' <summary>
+    ''' Marks the business record that the receivables screens read as the company's own.
+    ''' </summary>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Status", DbType:="Bit")>  _
+    Public Property Status As System.Nullable(Of Boolean)
+        Get
+            Return Me._Status
+        End Get
+        Set(ByVal value As System.Nullable(Of Boolean))
+            If (Me._Status.Equals(value) = False) Then
+                Me.SendPropertyChanging()
+                Me._Status = value
+                Me.SendPropertyChanged("Status")
             End If
         End Set
     End Property
