@@ -912,13 +912,13 @@ namespace TorsaVan
                         pr.EFIN = txtInfo2.Text;
                     }
                 }
-                // The screen is cleared before SelectedItem is read. Clearing sets
-                // cmbCompanyID.Text to an empty string, which can clear the selection, and the
-                // null test below then decides whether the stage changes.
+                // The selection is read before the screen is cleared: clearing sets
+                // cmbCompanyID.Text to an empty string, which clears the selection.
+                object transmitter = cmbCompanyID.SelectedItem;
                 clearScreen();
-                if (cmbCompanyID.SelectedItem != null)
+                if (transmitter != null)
                 {
-                    strTransmitterID = cmbCompanyID.SelectedItem.ToString();
+                    strTransmitterID = transmitter.ToString();
                     cmbCompanyID.SelectedItem = null;
                     // Builds the transmitter's own folder, for example a data path "C:\Data" with
                     // ID "ACME01" gives "C:\Data\ACME01\". Old zip files in it are purged before
