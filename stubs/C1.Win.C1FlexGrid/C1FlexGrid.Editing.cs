@@ -35,10 +35,6 @@ namespace C1.Win.C1FlexGrid
             return true;
         }
 
-        public bool StartEditing() => StartEditing(_row, _col);
-
-        public bool StartEditing(int row, int col) => StartEditing(row, col, null, false);
-
         /// <summary>Opens the editor on a cell; false when the cell cannot be edited or BeforeEdit cancels.</summary>
         internal bool StartEditing(int row, int col, string initialText, bool dropDown)
         {
@@ -191,11 +187,9 @@ namespace C1.Win.C1FlexGrid
             else _editor.SetBounds(r.X, r.Y, Math.Max(20, r.Width - 1), Math.Max(r.Height - 1, _editor is ComboBox ? 0 : 4));
         }
 
-        public bool FinishEditing() => FinishEditing(false);
-
         /// <summary>Closes the editor. Unless cancelled, the text is validated (ValidateEdit, the column's
         /// DataType) and stored, and AfterEdit is raised; false when validation keeps the editor open.</summary>
-        public bool FinishEditing(bool cancel)
+        internal bool FinishEditing(bool cancel)
         {
             if (_editor == null || _finishing) return true;
             _finishing = true;

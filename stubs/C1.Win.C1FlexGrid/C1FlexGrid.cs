@@ -148,7 +148,7 @@ namespace C1.Win.C1FlexGrid
         public event RangeEventHandler AfterSelChange;
         public event OwnerDrawCellEventHandler OwnerDrawCell;
         public event GetErrorInfoEventHandler GetCellErrorInfo;
-        public event SortColEventHandler BeforeSort;
+        internal event SortColEventHandler BeforeSort;
         public event SortColEventHandler AfterSort;
         public event EventHandler AfterFilter;
         public event ListChangedEventHandler AfterDataRefresh;
@@ -215,14 +215,12 @@ namespace C1.Win.C1FlexGrid
 
         public bool SetData(int row, string colName, object value) => SetData(row, ColIndex(colName), value);
 
-        public bool SetData(int row, string colName, object value, bool coerce) => SetData(row, ColIndex(colName), value, coerce);
-
         public bool SetData(int row, int col, object value) => SetData(row, col, value, true);
 
         /// <summary>Stores a value. In data rows it is converted to the column's DataType first (text is
         /// parsed with the current culture, empty text becomes null); a value that does not convert is
         /// stored as given and the call returns false. CellChanged is raised when the value changes.</summary>
-        public bool SetData(int row, int col, object value, bool coerce)
+        internal bool SetData(int row, int col, object value, bool coerce)
         {
             CheckCell(row, col);
             Row r = _rows._list[row];
@@ -345,9 +343,7 @@ namespace C1.Win.C1FlexGrid
         public void Clear(ClearFlags flags) =>
             Clear(flags, _rows.Fixed, 0, _rows.Count - 1, _cols.Count - 1);
 
-        public void Clear(ClearFlags flags, int row, int col) => Clear(flags, row, col, row, col);
-
-        public void Clear(ClearFlags flags, int row1, int col1, int row2, int col2)
+        internal void Clear(ClearFlags flags, int row1, int col1, int row2, int col2)
         {
             FinishEditing(false);
             int rTop = Math.Max(0, Math.Min(row1, row2)), rBottom = Math.Min(_rows.Count - 1, Math.Max(row1, row2));
@@ -368,10 +364,6 @@ namespace C1.Win.C1FlexGrid
             }
             Invalidate();
         }
-
-        public object GetUserData(int row, int col) { CheckCell(row, col); return _rows._list[row].GetCell(_cols._list[col], false)?.UserData; }
-
-        public void SetUserData(int row, int col, object data) { CheckCell(row, col); _rows._list[row].GetCell(_cols._list[col], true).UserData = data; }
 
         // ----- styles and check boxes -----
 
@@ -483,11 +475,9 @@ namespace C1.Win.C1FlexGrid
         /// <summary>Makes a cell current and selected, and scrolls it into view.</summary>
         public void Select(int row, int col) => Select(row, col, row, col, true);
 
-        public void Select(int row, int col, bool show) => Select(row, col, row, col, show);
-
         public void Select(int row1, int col1, int row2, int col2) => Select(row1, col1, row2, col2, true);
 
-        public void Select(int row1, int col1, int row2, int col2, bool show)
+        internal void Select(int row1, int col1, int row2, int col2, bool show)
         {
             if (_selectionMode == SelectionModeEnum.ListBox)
             {
@@ -498,8 +488,6 @@ namespace C1.Win.C1FlexGrid
             MoveTo(row1, col1, row2, col2, true, false);
             if (show && _row >= 0) ShowCell(_row, Math.Max(_col, 0));
         }
-
-        public void Select(CellRange range) => Select(range.r1, range.c1, range.r2, range.c2, true);
 
         internal IEnumerable<Row> SelectedRows()
         {
@@ -603,11 +591,9 @@ namespace C1.Win.C1FlexGrid
         }
 
         /// <summary>Appends a row holding the tab-separated values of <paramref name="item"/>, from column 0.</summary>
-        public Row AddItem(string item) => AddItem(item, _rows.Count);
-
-        public Row AddItem(string item, int index)
+        public Row AddItem(string item)
         {
-            Row row = index >= _rows.Count ? _rows.Add() : _rows.Insert(index);
+            Row row = _rows.Add();
             if (!string.IsNullOrEmpty(item))
             {
                 string[] parts = item.Split(ClipSeparators[0]);
@@ -615,15 +601,6 @@ namespace C1.Win.C1FlexGrid
             }
             return row;
         }
-
-        public Row AddItem(object[] items)
-        {
-            Row row = _rows.Add();
-            for (int c = 0; c < items.Length && c < _cols.Count; c++) SetData(row.Index, c, items[c]);
-            return row;
-        }
-
-        public void RemoveItem() { if (_rows.Count > _rows.Fixed) _rows.Remove(_rows.Count - 1); }
 
         public void RemoveItem(int index) => _rows.Remove(index);
 

@@ -24,7 +24,7 @@ namespace C1.Win.C1FlexGrid
         public Color ForeColor { get => _fore; set { _fore = value; Changed(); } }
         public Font Font { get => _font; set { _font = value; Changed(); } }
         public TextAlignEnum TextAlign { get => _align ?? TextAlignEnum.GeneralCenter; set { _align = value; Changed(); } }
-        public string Format { get => _format; set { _format = value; Changed(); } }
+        internal string Format { get => _format; set { _format = value; Changed(); } }
 
         internal bool HasTextAlign => _align.HasValue;
 
@@ -93,16 +93,12 @@ namespace C1.Win.C1FlexGrid
         }
 
         public CellStyle Normal => this[CellStyleEnum.Normal];
-        public CellStyle Alternate => this[CellStyleEnum.Alternate];
-        public CellStyle Fixed => this[CellStyleEnum.Fixed];
         public CellStyle Highlight => this[CellStyleEnum.Highlight];
-        public CellStyle Focus => this[CellStyleEnum.Focus];
-        public CellStyle Editor => this[CellStyleEnum.Editor];
-        public CellStyle Disabled => this[CellStyleEnum.Disabled];
+        internal CellStyle Alternate => this[CellStyleEnum.Alternate];
+        internal CellStyle Fixed => this[CellStyleEnum.Fixed];
+        internal CellStyle Disabled => this[CellStyleEnum.Disabled];
 
         internal CellStyle Subtotal0 => this[CellStyleEnum.Subtotal0];
-
-        public int Count => _list.Count;
 
         public CellStyle this[CellStyleEnum style] => this[style == CellStyleEnum.Standard ? "Normal" : style.ToString()];
 
@@ -119,8 +115,6 @@ namespace C1.Win.C1FlexGrid
             }
         }
 
-        public bool Contains(string name) => this[name] != null;
-
         /// <summary>Adds a style of that name, or returns the one already there.</summary>
         public CellStyle Add(string name)
         {
@@ -128,13 +122,6 @@ namespace C1.Win.C1FlexGrid
             if (s != null) return s;
             s = new CellStyle(_grid, name);
             _list.Add(s);
-            return s;
-        }
-
-        public CellStyle Add(string name, CellStyle basedOn)
-        {
-            var s = Add(name);
-            s.MergeFrom(basedOn);
             return s;
         }
 
@@ -146,37 +133,24 @@ namespace C1.Win.C1FlexGrid
     public struct CellRange
     {
         private readonly C1FlexGrid _grid;
-        public int r1, c1, r2, c2;
+        internal int r1, c1, r2, c2;
 
         internal CellRange(C1FlexGrid grid, int row1, int col1, int row2, int col2)
         {
             _grid = grid; r1 = row1; c1 = col1; r2 = row2; c2 = col2;
         }
 
-        public int TopRow => Math.Min(r1, r2);
-        public int BottomRow => Math.Max(r1, r2);
-        public int LeftCol => Math.Min(c1, c2);
-        public int RightCol => Math.Max(c1, c2);
-        public bool IsValid => _grid != null && r1 >= 0 && c1 >= 0 && r2 >= 0 && c2 >= 0;
-        public bool IsSingleCell => r1 == r2 && c1 == c2;
+        internal int TopRow => Math.Min(r1, r2);
+        internal int BottomRow => Math.Max(r1, r2);
+        internal int LeftCol => Math.Min(c1, c2);
+        internal int RightCol => Math.Max(c1, c2);
+        internal bool IsValid => _grid != null && r1 >= 0 && c1 >= 0 && r2 >= 0 && c2 >= 0;
 
-        public bool Contains(int row, int col) =>
+        internal bool Contains(int row, int col) =>
             IsValid && row >= TopRow && row <= BottomRow && col >= LeftCol && col <= RightCol;
 
-        /// <summary>The value of the top-left cell; setting it sets every cell of the range.</summary>
-        public object Data
-        {
-            get => IsValid ? _grid.GetData(TopRow, LeftCol) : null;
-            set
-            {
-                if (!IsValid) return;
-                for (int r = TopRow; r <= BottomRow; r++)
-                    for (int c = LeftCol; c <= RightCol; c++) _grid.SetData(r, c, value);
-            }
-        }
-
         /// <summary>The custom style of the top-left cell; setting it sets every cell of the range.</summary>
-        public CellStyle Style
+        internal CellStyle Style
         {
             get => IsValid ? _grid.GetCellStyle(TopRow, LeftCol) : null;
             set

@@ -33,14 +33,7 @@ namespace C1.Win.C1FlexGrid
         }
 
         /// <summary>Pixels of indentation per node level.</summary>
-        public int Indent { get; set; } = 12;
-
-        /// <summary>Collapses nodes deeper than <paramref name="level"/> and expands the others.</summary>
-        public void Show(int level)
-        {
-            foreach (Row r in _grid.Rows._list)
-                if (r.NodeOrNull != null) r.NodeOrNull.Collapsed = r.NodeOrNull.Level >= level;
-        }
+        internal int Indent => 12;
     }
 
     public class GridRenderer
@@ -214,8 +207,6 @@ namespace C1.Win.C1FlexGrid
 
     public partial class C1FlexGrid
     {
-        public bool PrintGrid(string docName) => PrintGrid(docName, PrintGridFlags.None, "", "");
-
         public bool PrintGrid(string docName, PrintGridFlags flags) => PrintGrid(docName, flags, "", "");
 
         /// <summary>Prints the grid (after a print dialog, or into a preview dialog, as the flags say).

@@ -29,7 +29,7 @@ namespace C1.Win.C1FlexGrid
 
         internal RowCol(C1FlexGrid grid) { _grid = grid; }
 
-        public C1FlexGrid Grid => _grid;
+        internal C1FlexGrid Grid => _grid;
         public int Index => _index;
         public object UserData { get; set; }
 
@@ -115,9 +115,6 @@ namespace C1.Win.C1FlexGrid
             set { if (_selected != value) { _selected = value; _grid?.Invalidate(); } }
         }
 
-        /// <summary>The list item this row shows when the grid is bound.</summary>
-        public object DataSource => _dataItem;
-
         public object this[int col]
         {
             get => _grid.GetData(_index, col);
@@ -177,7 +174,7 @@ namespace C1.Win.C1FlexGrid
             set { _width = value; _grid?.LayoutChanged(); }
         }
 
-        public int WidthDisplay
+        internal int WidthDisplay
         {
             get => !Visible ? 0 : _width >= 0 ? _width : (_grid?.Cols.DefaultSize ?? 85);
             set => Width = value;
@@ -232,7 +229,7 @@ namespace C1.Win.C1FlexGrid
 
         public AllowFiltering AllowFiltering { get; set; }
 
-        public AllowSortingEnum AllowSorting { get; set; } = AllowSortingEnum.SingleColumn;
+        internal AllowSortingEnum AllowSorting { get; set; } = AllowSortingEnum.SingleColumn;
 
         public override string ToString() => Name ?? Caption;
     }
@@ -253,16 +250,10 @@ namespace C1.Win.C1FlexGrid
             set { _level = value; Row.Grid?.LayoutChanged(); }
         }
 
-        public bool Collapsed
+        internal bool Collapsed
         {
             get => _collapsed;
             set { _collapsed = value; Row.Grid?.LayoutChanged(); }
-        }
-
-        public bool Expanded
-        {
-            get => !_collapsed;
-            set => Collapsed = !value;
         }
     }
 
@@ -300,7 +291,6 @@ namespace C1.Win.C1FlexGrid
             set { _defaultSize = value; _grid?.LayoutChanged(); }
         }
 
-        public int MinSize { get; set; }
         public int MaxSize { get; set; }
     }
 
@@ -368,15 +358,6 @@ namespace C1.Win.C1FlexGrid
         public Node AddNode(int level)
         {
             var row = Add();
-            row.IsNode = true;
-            row.Node.Level = level;
-            return row.Node;
-        }
-
-        /// <summary>Inserts a node (outline) row of the given level.</summary>
-        public Node InsertNode(int index, int level)
-        {
-            var row = Insert(index);
             row.IsNode = true;
             row.Node.Level = level;
             return row.Node;
@@ -468,43 +449,13 @@ namespace C1.Win.C1FlexGrid
             }
         }
 
-        public int IndexOf(string name)
+        internal int IndexOf(string name)
         {
             if (name == null) return -1;
             for (int i = 0; i < _list.Count; i++) if (_list[i].Name == name) return i;
             for (int i = 0; i < _list.Count; i++)
                 if (string.Equals(_list[i].Name, name, StringComparison.OrdinalIgnoreCase)) return i;
             return -1;
-        }
-
-        public bool Contains(string name) => IndexOf(name) >= 0;
-
-        public Column Add()
-        {
-            _grid.FinishEditing(true);
-            var c = new Column(_grid) { _index = _list.Count };
-            _list.Add(c);
-            _grid.ColsChanged();
-            return c;
-        }
-
-        public Column Insert(int index)
-        {
-            _grid.FinishEditing(true);
-            var c = new Column(_grid);
-            _list.Insert(index, c);
-            Renumber(index);
-            _grid.ColsChanged();
-            return c;
-        }
-
-        public void Remove(int index)
-        {
-            _grid.FinishEditing(true);
-            _list[index]._index = -1;
-            _list.RemoveAt(index);
-            Renumber(index);
-            _grid.ColsChanged();
         }
 
         public IEnumerator GetEnumerator() => new List<Column>(_list).GetEnumerator();
