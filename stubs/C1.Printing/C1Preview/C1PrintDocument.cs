@@ -116,7 +116,6 @@ namespace C1.C1Preview
     {
         readonly C1PrintDocument doc;
         readonly List<Page> pages = new List<Page>();
-        readonly Graphics measure;
         SizeF paper;
         float left, right, top, bottom, y;
         Page page;
@@ -126,8 +125,6 @@ namespace C1.C1Preview
         public DocumentComposer(C1PrintDocument doc)
         {
             this.doc = doc;
-            measure = Graphics.FromImage(new Bitmap(1, 1));
-            measure.PageUnit = GraphicsUnit.Point;
         }
 
         public List<Page> Compose()
@@ -233,13 +230,14 @@ namespace C1.C1Preview
             var f = new StringFormat(StringFormat.GenericDefault);
             f.Alignment = align == AlignHorzEnum.Center ? StringAlignment.Center : align == AlignHorzEnum.Right ? StringAlignment.Far : StringAlignment.Near;
             f.LineAlignment = StringAlignment.Near;
+            f.FormatFlags |= StringFormatFlags.NoClip;
             return f;
         }
 
         void FlowText(string text, ResolvedStyle style, float x, float width)
         {
-            float lineHeight = style.Font.GetHeight(measure);
-            List<string> lines = TextLines.Break(text ?? "", width, s => measure.MeasureString(s, style.Font, PointF.Empty, StringFormat.GenericTypographic).Width, true);
+            float lineHeight = Measure.LineHeight(style.Font);
+            List<string> lines = TextLines.Break(text ?? "", width, s => Measure.Width(s, style.Font), true);
             if (lines.Count == 0) lines.Add("");
             StringFormat format = Format(style.Align);
             foreach (string line in lines)
@@ -336,8 +334,8 @@ namespace C1.C1Preview
                 any = true;
                 ResolvedStyle s = CellStyle(t, row.Template, c, cell, tableStyle);
                 string text = Expressions.Expand(cell.Text, row.Scope, doc.DataSchema);
-                float th = string.IsNullOrEmpty(text) ? s.Font.GetHeight(measure)
-                    : measure.MeasureString(text, s.Font, new SizeF(Math.Max(1, widths[c] - 2 * CellPadX - 1), float.MaxValue), Format(s.Align)).Height;
+                float th = string.IsNullOrEmpty(text) ? Measure.LineHeight(s.Font)
+                    : Measure.Height(text, s.Font, widths[c] - 2 * CellPadX - 2, Format(s.Align));
                 h = Math.Max(h, th + 2 * CellPadY);
             }
             return any ? h : 0;

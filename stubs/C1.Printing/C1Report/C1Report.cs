@@ -304,6 +304,19 @@ namespace C1.C1Report
 
         public void Print() => document.Print();
 
+        /// <summary>Prints with the given printer settings (null: the report's own), after the
+        /// print dialog when showDialog is true.</summary>
+        public void Print(PrinterSettings printerSettings, bool showDialog)
+        {
+            if (printerSettings != null) document.PrinterSettings = printerSettings;
+            if (showDialog)
+            {
+                using (var dialog = new System.Windows.Forms.PrintDialog { Document = document, UseEXDialog = true, AllowSomePages = true })
+                    if (dialog.ShowDialog() != System.Windows.Forms.DialogResult.OK) return;
+            }
+            document.Print();
+        }
+
         /// <summary>Prints pages from..to (1-based) on the named printer.</summary>
         public void RenderToPrinter(string printerName, int fromPage, int toPage)
         {
@@ -379,7 +392,6 @@ namespace C1.C1Report
     internal sealed class ReportComposer
     {
         readonly C1Report report;
-        readonly Graphics measure;
         readonly List<Page> pages = new List<Page>();
         readonly List<TextOp> pageNumberOps = new List<TextOp>();
         readonly Font font, boldFont;
@@ -393,8 +405,6 @@ namespace C1.C1Report
         public ReportComposer(C1Report report)
         {
             this.report = report;
-            measure = Graphics.FromImage(new Bitmap(1, 1));
-            measure.PageUnit = GraphicsUnit.Point;
             font = new Font(report.FontName, report.FontSize, FontStyle.Regular, GraphicsUnit.Point);
             boldFont = new Font(report.FontName, report.FontSize, FontStyle.Bold, GraphicsUnit.Point);
         }
@@ -489,14 +499,14 @@ namespace C1.C1Report
             if (!string.IsNullOrEmpty(report.Title))
             {
                 var titleFont = new Font(report.FontName, report.FontSize + 5, FontStyle.Bold, GraphicsUnit.Point);
-                float h = titleFont.GetHeight(measure);
+                float h = Measure.LineHeight(titleFont);
                 AddText(report.Title, titleFont, new RectangleF(left, y, right - left, h), StringAlignment.Center);
                 y += h + 4;
             }
             Section header = report.Sections[SectionTypeEnum.PageHeader];
             if (header.Fields.Count > 0) DrawSection(header);
             Section footer = report.Sections[SectionTypeEnum.PageFooter];
-            float lineHeight = font.GetHeight(measure);
+            float lineHeight = Measure.LineHeight(font);
             if (report.PageNumbers)
             {
                 var op = new TextOp { Text = "Page " + pages.Count + " of {0}", Font = font, Color = Color.Black, Rect = new RectangleF(left, bottom - lineHeight, right - left, lineHeight), Format = Format(StringAlignment.Far) };
@@ -515,7 +525,7 @@ namespace C1.C1Report
             }
             if (columns.Any(c => !string.IsNullOrEmpty(c.Caption)))
             {
-                float h = boldFont.GetHeight(measure) + 2;
+                float h = Measure.LineHeight(boldFont) + 2;
                 for (int i = 0; i < columns.Count; i++)
                     AddText(columns[i].Caption ?? "", boldFont, new RectangleF(colX[i] + 1, y + 1, colW[i] - 2, h), columns[i].Align);
                 y += h;
@@ -530,7 +540,7 @@ namespace C1.C1Report
             if (y + h > bottom && y > top) NewPage();
         }
 
-        static StringFormat Format(StringAlignment align) => new StringFormat(StringFormat.GenericDefault) { Alignment = align, LineAlignment = StringAlignment.Near };
+        static StringFormat Format(StringAlignment align) => new StringFormat(StringFormat.GenericDefault) { Alignment = align, LineAlignment = StringAlignment.Near, FormatFlags = StringFormatFlags.NoClip };
 
         void AddText(string text, Font f, RectangleF rect, StringAlignment align)
         {
@@ -585,7 +595,7 @@ namespace C1.C1Report
         {
             float h = s.Height;
             foreach (Field f in s.Fields)
-                h = Math.Max(h, (f.Top ?? 0) + (f.Height ?? FontOf(f).GetHeight(measure)));
+                h = Math.Max(h, (f.Top ?? 0) + (f.Height ?? Measure.LineHeight(FontOf(f))));
             return h;
         }
 
@@ -605,7 +615,7 @@ namespace C1.C1Report
             {
                 if (f.Left == null && s.Type == SectionTypeEnum.Detail) continue;
                 Font ff = FontOf(f);
-                var rect = new RectangleF(left + (f.Left ?? 0), y + (f.Top ?? 0), f.Width ?? (right - left - (f.Left ?? 0)), f.Height ?? ff.GetHeight(measure));
+                var rect = new RectangleF(left + (f.Left ?? 0), y + (f.Top ?? 0), f.Width ?? (right - left - (f.Left ?? 0)), f.Height ?? Measure.LineHeight(ff));
                 DrawField(f, row, rect, ff);
             }
         }
@@ -639,8 +649,8 @@ namespace C1.C1Report
                 if (f.IsPicture) { rowHeight = Math.Max(rowHeight, f.Height ?? 0); continue; }
                 texts[i] = Display(f, row);
                 Font ff = FontOf(f);
-                float h = string.IsNullOrEmpty(texts[i]) ? ff.GetHeight(measure)
-                    : measure.MeasureString(texts[i], ff, new SizeF(Math.Max(1, colW[i] - 3), float.MaxValue), Format(f.Align)).Height;
+                float h = string.IsNullOrEmpty(texts[i]) ? Measure.LineHeight(ff)
+                    : Measure.Height(texts[i], ff, colW[i] - 4, Format(f.Align));
                 rowHeight = Math.Max(rowHeight, h + 2);
             }
             float placed = detail.Fields.Any(f => f.Left != null) ? SectionHeight(new Section(SectionTypeEnum.Detail) { Height = detail.Height }.With(detail.Fields.Where(f => f.Left != null)), row) : 0;
@@ -656,8 +666,8 @@ namespace C1.C1Report
         {
             string text = g.Text == null ? g.By + ": " + Text(row(g.By))
                 : Regex.Replace(g.Text, @"\{([^}]+)\}", m => Text(row(m.Groups[1].Value)));
-            float h = boldFont.GetHeight(measure) + 4;
-            Space(h + font.GetHeight(measure));
+            float h = Measure.LineHeight(boldFont) + 4;
+            Space(h + Measure.LineHeight(font));
             AddText(text, boldFont, new RectangleF(left, y + 2, right - left, h), StringAlignment.Near);
             y += h;
         }
@@ -670,7 +680,7 @@ namespace C1.C1Report
 
         void TotalsRow(string caption, decimal[,] sums, int level)
         {
-            float h = boldFont.GetHeight(measure) + 4;
+            float h = Measure.LineHeight(boldFont) + 4;
             Space(h);
             page.Ops.Add(new LineOp { Color = Color.Black, Width = 0.5f, P1 = new PointF(left, y + 1), P2 = new PointF(right, y + 1) });
             bool captioned = false;

@@ -212,7 +212,7 @@ namespace C1.Printing
             using (Graphics g = Graphics.FromImage(bmp))
             {
                 g.Clear(Color.White);
-                g.PageUnit = GraphicsUnit.Point;
+                Measure.UsePoints(g);
                 Draw(g, page);
             }
             return bmp;
@@ -259,11 +259,60 @@ namespace C1.Printing
             base.OnPrintPage(e);
             if (pages == null || next > last || pages.Count == 0) { e.HasMorePages = false; return; }
             GraphicsState state = e.Graphics.Save();
-            e.Graphics.PageUnit = GraphicsUnit.Point;
+            Measure.UsePoints(e.Graphics);
             PageRenderer.Draw(e.Graphics, pages[next]);
             e.Graphics.Restore(state);
             next++;
             e.HasMorePages = next <= last;
+        }
+    }
+
+    /// <summary>Text measured in points (on a fine grid, so that the hinting of small pixel sizes
+    /// does not change the widths), and graphics set to draw in points.</summary>
+    internal static class Measure
+    {
+        const float Scale = 4f;
+        static readonly Graphics graphics = Graphics.FromImage(new Bitmap(1, 1));
+        static readonly Dictionary<Font, Font> large = new Dictionary<Font, Font>();
+
+        /// <summary>The font at four times its size, and how many pixels of it make one point.</summary>
+        static Font Large(Font font, out float pixelsPerPoint)
+        {
+            pixelsPerPoint = Scale * graphics.DpiY / 72f;
+            if (!large.TryGetValue(font, out Font f))
+                large[font] = f = new Font(string.IsNullOrEmpty(font.OriginalFontName) ? font.Name : font.OriginalFontName, font.SizeInPoints * Scale, font.Style, GraphicsUnit.Point);
+            return f;
+        }
+
+        public static float LineHeight(Font font) => font.GetHeight(72f);
+
+        public static float Width(string text, Font font)
+        {
+            lock (graphics)
+            {
+                Font f = Large(font, out float k);
+                return graphics.MeasureString(text, f, PointF.Empty, StringFormat.GenericTypographic).Width / k;
+            }
+        }
+
+        public static float Height(string text, Font font, float width, StringFormat format)
+        {
+            lock (graphics)
+            {
+                // The number of lines as laid out, each as high as the font's line spacing.
+                Font f = Large(font, out float k);
+                float all = graphics.MeasureString(text, f, new SizeF(Math.Max(1, width) * k, 1000000f), format).Height;
+                float one = graphics.MeasureString("X", f, new SizeF(1000000f, 1000000f), format).Height;
+                return (float)Math.Max(1, Math.Round(all / one)) * LineHeight(font);
+            }
+        }
+
+        /// <summary>Makes one unit of the graphics one point (through a transform: drawing text with
+        /// the page unit set to points goes wrong in Mono's GDI+).</summary>
+        public static void UsePoints(Graphics g)
+        {
+            g.PageUnit = GraphicsUnit.Pixel;
+            g.ScaleTransform(g.DpiX / 72f, g.DpiY / 72f);
         }
     }
 
