@@ -10,7 +10,7 @@
 //   DATEPART, DATEADD, DATEDIFF, DATENAME, YEAR, MONTH, DAY, GETDATE, LEN, DATALENGTH, CHARINDEX, NEWID
 //                                         -> functions registered in SqlCeFunctions
 //   a + b on text                         -> a || b (or TSQL_ADD(a, b) where only the values can tell)
-//   N'text' -> 'text'; 'True'/'False' compared or assigned -> 1/0; date literals ('12/14/2026',
+//   WITH (NOLOCK) and other table hints -> dropped; N'text' -> 'text'; 'True'/'False' compared or assigned -> 1/0; date literals ('12/14/2026',
 //   '2026-12-14') -> the stored date form; dbo. prefixes dropped; [brackets] kept (SQLite reads them)
 //   CREATE TABLE: a column with IDENTITY -> INTEGER PRIMARY KEY AUTOINCREMENT (its PRIMARY KEY
 //                 constraint dropped); text columns COLLATE NOCASE; decimal/numeric/money declared
@@ -506,6 +506,9 @@ namespace System.Data.SqlServerCe
         static readonly Regex usDate = new Regex(@"^\d{1,2}/\d{1,2}/\d{4}( +\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?( *[AaPp][Mm])?)?$");
         static readonly Regex isoDate = new Regex(@"^\d{4}-\d{2}-\d{2}$");
 
+        static readonly HashSet<string> tableHints = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
+            { "NOLOCK", "ROWLOCK", "PAGLOCK", "TABLOCK", "UPDLOCK", "HOLDLOCK", "READPAST", "READUNCOMMITTED", "READCOMMITTED", "XLOCK", "INDEX" };
+
         static List<Tok> Rewrite(List<Tok> list, Dictionary<string, char> kinds)
         {
             var items = new List<Tok>();
@@ -514,6 +517,13 @@ namespace System.Data.SqlServerCe
                 var t = list[i];
                 // dbo.name -> name
                 if (t.IsName && t.Text.Equals("dbo", StringComparison.OrdinalIgnoreCase) && i + 2 < list.Count && list[i + 1].IsOp(".") && list[i + 2].IsName)
+                {
+                    i++;
+                    continue;
+                }
+                // Table hints: WITH (NOLOCK) and the like
+                if (t.Is("WITH") && i + 1 < list.Count && list[i + 1].Kind == K.Group && list[i + 1].Items.Count > 0 &&
+                    list[i + 1].Items.All(x => x.IsOp(",") || (x.Kind == K.Word && tableHints.Contains(x.Text))))
                 {
                     i++;
                     continue;
@@ -657,7 +667,10 @@ namespace System.Data.SqlServerCe
                 items.RemoveRange(t, removed);
                 int end = items.FindIndex(s + 1, x => IsSetOperator(x));
                 var limit = new[] { Word("LIMIT"), count };
-                if (end < 0)
+                // In a UNION the TOP is that SELECT's own, so the SELECT becomes a subquery with its LIMIT.
+                bool compound = end >= 0 || items.Take(s).Any(IsSetOperator);
+                if (end < 0) end = items.Count;
+                if (!compound)
                 {
                     items.AddRange(limit);
                 }
