@@ -1,8 +1,9 @@
 // Stand-in for ErikEJ's SqlCeBulkCopy (ErikEJ.SqlCe), the bulk loader the programs use to write a
 // DataTable, a data reader or a list of entity objects into one table. Here it is a parameterised
 // INSERT per row inside a transaction (one per BatchSize rows). Source columns are matched to the
-// table's columns by name, without regard to case (an entity's members by their Column name); the
-// others are skipped. The identity column is filled by the table, not from the source. Without
+// table's columns by name, without regard to case (an entity's members by their Column name); a
+// source column the table lacks fails the copy. The identity column is filled by the table, not
+// from the source. Without
 // KeepNulls a null goes in as the column's default, where the column has one. Decimals are rounded
 // to their column's scale, as SQL CE stores them.
 using System;
@@ -168,6 +169,7 @@ namespace ErikEJ.SqlCe
         List<Column> Columns(string[] sourceNames)
         {
             var columns = new List<Column>();
+            var seen = new HashSet<string>();
             bool found = false;
             using (var cmd = connection.Inner.CreateCommand())
             {
@@ -182,6 +184,7 @@ namespace ErikEJ.SqlCe
                         string name = r.GetString(0);
                         bool identity = Convert.ToInt64(r.GetValue(3)) == 1 && r.GetString(4).IndexOf("AUTOINCREMENT", StringComparison.OrdinalIgnoreCase) >= 0;
                         int source = Array.FindIndex(sourceNames, n => string.Equals(n, name, StringComparison.OrdinalIgnoreCase));
+                        if (source >= 0) seen.Add(sourceNames[source]);
                         if (identity || source < 0) continue;
                         SqlCeValues.ClrType(r.IsDBNull(1) ? "" : r.GetString(1), out int scale);
                         columns.Add(new Column { Name = name, Source = source, Scale = scale, HasDefault = !r.IsDBNull(2) });
@@ -189,6 +192,9 @@ namespace ErikEJ.SqlCe
                 }
             }
             if (!found) throw new SqlCeException("The specified table does not exist. [ " + DestinationTableName + " ]", 25070);
+            var missing = sourceNames.Where(n => !seen.Contains(n)).ToList();
+            if (missing.Count > 0)
+                throw new SqlCeException("The column name is not valid. [ Table = " + DestinationTableName + ", Column = " + missing[0] + " ]", 25503);
             return columns;
         }
 
