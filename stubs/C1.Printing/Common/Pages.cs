@@ -173,14 +173,7 @@ namespace C1.Printing
                 switch (op)
                 {
                     case TextOp t:
-                        if (string.IsNullOrEmpty(t.Text)) break;
-                        using (var brush = new SolidBrush(t.Color))
-                        {
-                            if (t.Rect.Width <= 0 || t.Rect.Height <= 0)
-                                g.DrawString(t.Text, t.Font, brush, t.Rect.Location, t.Format);
-                            else
-                                g.DrawString(t.Text, t.Font, brush, t.Rect, t.Format);
-                        }
+                        if (!string.IsNullOrEmpty(t.Text)) DrawText(g, t);
                         break;
                     case ImageOp i:
                         RectangleF dest = i.Image.Place(i.Rect, i.Fit, i.Align);
@@ -201,6 +194,48 @@ namespace C1.Printing
                         if (!b.Stroke.IsEmpty) using (var pen = new Pen(b.Stroke, b.Width)) g.DrawRectangle(pen, b.Rect.X, b.Rect.Y, b.Rect.Width, b.Rect.Height);
                         break;
                 }
+            }
+        }
+
+        /// <summary>Text in its rectangle, line by line as the PDF writer lays it out (Mono's GDI+
+        /// spaces the lines of one DrawString wrongly when the graphics are scaled).</summary>
+        static void DrawText(Graphics g, TextOp t)
+        {
+            StringFormat f = t.Format ?? StringFormat.GenericDefault;
+            RectangleF rect = t.Rect;
+            bool hasBox = rect.Width > 0 && rect.Height > 0;
+            bool wrap = hasBox && (f.FormatFlags & StringFormatFlags.NoWrap) == 0;
+            List<string> lines = TextLines.Break(t.Text.Replace("\t", "    "), rect.Width, s => Measure.Width(s, t.Font), wrap);
+            float lineHeight = Measure.LineHeight(t.Font);
+            float total = lineHeight * lines.Count, y = rect.Y;
+            if (hasBox)
+            {
+                if (f.LineAlignment == StringAlignment.Center) y += (rect.Height - total) / 2;
+                else if (f.LineAlignment == StringAlignment.Far) y += rect.Height - total;
+            }
+            Font font = WorldFont(t.Font);
+            using (var brush = new SolidBrush(t.Color))
+            using (var line = new StringFormat(StringFormat.GenericTypographic) { Alignment = hasBox ? f.Alignment : StringAlignment.Near, FormatFlags = StringFormatFlags.NoWrap | StringFormatFlags.NoClip })
+            {
+                foreach (string text in lines)
+                {
+                    if (text.Length > 0) g.DrawString(text, font, brush, new RectangleF(rect.X, y, hasBox ? rect.Width : 100000f, lineHeight), line);
+                    y += lineHeight;
+                }
+            }
+        }
+
+        static readonly Dictionary<Font, Font> worldFonts = new Dictionary<Font, Font>();
+
+        /// <summary>The font sized in world units: the graphics draw one point per unit through a
+        /// transform, so a size in points would be scaled twice.</summary>
+        static Font WorldFont(Font font)
+        {
+            lock (worldFonts)
+            {
+                if (!worldFonts.TryGetValue(font, out Font f))
+                    worldFonts[font] = f = new Font(string.IsNullOrEmpty(font.OriginalFontName) ? font.Name : font.OriginalFontName, font.SizeInPoints, font.Style, GraphicsUnit.Pixel);
+                return f;
             }
         }
 
@@ -295,16 +330,11 @@ namespace C1.Printing
             }
         }
 
+        /// <summary>The height of the text broken into lines of the width (unless the format says NoWrap).</summary>
         public static float Height(string text, Font font, float width, StringFormat format)
         {
-            lock (graphics)
-            {
-                // The number of lines as laid out, each as high as the font's line spacing.
-                Font f = Large(font, out float k);
-                float all = graphics.MeasureString(text, f, new SizeF(Math.Max(1, width) * k, 1000000f), format).Height;
-                float one = graphics.MeasureString("X", f, new SizeF(1000000f, 1000000f), format).Height;
-                return (float)Math.Max(1, Math.Round(all / one)) * LineHeight(font);
-            }
+            bool wrap = format == null || (format.FormatFlags & StringFormatFlags.NoWrap) == 0;
+            return Math.Max(1, TextLines.Break(text ?? "", width, s => Width(s, font), wrap).Count) * LineHeight(font);
         }
 
         /// <summary>Makes one unit of the graphics one point (through a transform: drawing text with
