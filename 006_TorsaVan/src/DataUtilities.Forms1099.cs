@@ -96,11 +96,10 @@ namespace TorsaVan
             item.EmployeeDemoID = row.VendorID;
             item.RecipientsId = row.VendorID;
             string key = formTypeKey(row.Type1099);
-            if (stateBoxes.ContainsKey(key))
-            {
-                List<string> states = stateBoxes[key].Select(box => field(item, box)).Where(s => s != "").ToList();
-                item.State = states.Count > 0 ? states : null;
-            }
+            List<string> states = stateBoxes.ContainsKey(key) ? stateBoxes[key].Select(box => field(item, box)).Where(s => s != "").ToList() : new List<string>();
+            // A 1099-R return tells whether it has state data by State being set at all; the other
+            // forms list the states they hold.
+            item.State = states.Count > 0 || key != "1099-R" ? states : null;
             if (stateIncomeBox.ContainsKey(key) && field(item, stateIncomeBox[key]) != "")
                 item.State_Income = field(item, stateIncomeBox[key]);
             return item;

@@ -61,7 +61,7 @@ namespace TorsaVan
         public long EmployeeDemoID;
         public long? RecipientsId;
         /// <summary>
-        /// The state codes filled in the form's state boxes; null when there are none.
+        /// The state codes filled in the form's state boxes (for a 1099-R without any: null).
         /// </summary>
         public List<string> State;
         /// <summary>

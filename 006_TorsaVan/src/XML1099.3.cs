@@ -7,9 +7,8 @@ namespace TorsaVan
     {
         /// <summary>
         /// Writes one IRSubmission1Detail holding a RecordGrp for every record of the given form
-        /// type. The match on formTypeCd is exact and case-sensitive. The 1099 codes carry a hyphen
-        /// ("1099-MISC"), while "1098E" and "1098T" do not. Any other code writes an empty
-        /// IRSubmission1Detail element.
+        /// type. The match on formTypeCd is exact and case-sensitive, on the stored keys
+        /// ("1099-MISC", "1098-E"). Any other code writes an empty IRSubmission1Detail element.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void ComposeIRSubmission1Detail(ref XmlTextWriter xmlWriter, string formTypeCd, string companyID)
@@ -173,7 +172,7 @@ namespace TorsaVan
                 }
                 recordNumber = 1;
             }
-            else if (formTypeCd == "1098E")
+            else if (formTypeCd == "1098-E")
             {
                 // studentLoanRecords is filled by Compose1098ETotalGrp, which must run first.
                 foreach (Main1099 record in studentLoanRecords)
@@ -184,7 +183,7 @@ namespace TorsaVan
                 }
                 recordNumber = 1;
             }
-            else if (formTypeCd == "1098T")
+            else if (formTypeCd == "1098-T")
             {
                 // tuitionRecords is filled by Compose1098TTotalGrp, which must run first.
                 foreach (Main1099 record in tuitionRecords)

@@ -522,8 +522,8 @@ namespace TorsaVan {
                     m_validComp.Add("Issuer ID: " + company.companyId + " Issuer name: " + company.companyName);
                     m_validComp.Add("Sequence num for this company: " + sequenceNo.ToString());
 
-                    // Load records
-                    ComposeIRSubmission1Detail(ref xmlWriter, current1099Type, company.companyId);
+                    // Load records; the records are picked by the form's stored key ("1099-NEC").
+                    ComposeIRSubmission1Detail(ref xmlWriter, DataUtilities.formTypeKey(current1099Type), company.companyId);
 
                     xmlWriter.WriteEndElement();
                     sequenceNo++;
