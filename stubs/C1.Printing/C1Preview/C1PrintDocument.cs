@@ -276,20 +276,21 @@ namespace C1.C1Preview
             Expand(t, 0, t.Rows.Count - 1, null, new HashSet<TableVectorGroup>(), rows);
             List<RowInstance> headers = rows.FindAll(r => r.Header);
             Style tableStyle = Chain(t.Style, ambient);
-            bool firstRowOnPage = true;
-            foreach (RowInstance row in rows)
+            for (int i = 0; i < rows.Count; i++)
             {
+                RowInstance row = rows[i];
                 if (doc.IsCancelled) return;
                 float h = RowHeight(t, row, widths, tableStyle);
                 if (h <= 0) continue;
-                if (y + h > bottom && y > top && !firstRowOnPage)
+                // A heading row keeps the row after it on its page.
+                float keep = row.Header && i + 1 < rows.Count && !rows[i + 1].Header ? RowHeight(t, rows[i + 1], widths, tableStyle) : 0;
+                if (y + h + keep > bottom && y > top)
                 {
                     NewPage();
                     if (!row.Header)
                         foreach (RowInstance hr in headers) DrawRow(t, hr, widths, x, RowHeight(t, hr, widths, tableStyle), tableStyle);
                 }
                 DrawRow(t, row, widths, x, h, tableStyle);
-                firstRowOnPage = false;
             }
         }
 
