@@ -993,11 +993,12 @@ namespace TorsaVan
                             {
                                 string strRecord = txtRecordID.Text.TrimEnd();
 
-                                // Joins the three IDs with dashes. Submission and record are at
-                                // most 2 characters each (MaxLength). For example, with submission
-                                // "1" and record "3", the key is the 26-character receipt followed
-                                // by "-1-3".
-                                string transmitterKeyValue = idReceipt + "-" + strSubmissions + "-" + strRecord;
+                                // Joins the three IDs with "|", the separator the corrected
+                                // return splits the key on. Submission and record are at most 2
+                                // characters each (MaxLength). For example, with submission "1"
+                                // and record "3", the key is the 26-character receipt followed by
+                                // "|1|3".
+                                string transmitterKeyValue = idReceipt + "|" + strSubmissions + "|" + strRecord;
 
                                 // Only the first ticked box in this order is used: recipient,
                                 // wrong form to recipient, wrong form type, then amount. The
