@@ -29,7 +29,7 @@ Friend Class AddNewForm1099
             g_MyVendorID = Nothing
         Else
             Try
-                Dim db As New Global.WindowsApplication_1099.WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+                Dim db As New MyDatabaseContext(g_strConnectionString)
                 ' Read-only lookup, so change tracking is not needed.
                 db.ObjectTrackingEnabled = False
                 Dim strVendorID As String = C1Combo1.SelectedValue.ToString

@@ -23,7 +23,7 @@ Partial Class Form_1096_23
             TextBox6.Text = ""
             TextBox7.Text = ""
 
-            Dim myDB = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim myDB = New MyDatabaseContext(g_strConnectionString)
             ' This is a read-only lookup, so change tracking is turned off. LINQ to SQL cannot
             ' submit changes through this context once tracking is off.
             myDB.ObjectTrackingEnabled = False

@@ -6,8 +6,8 @@ Friend Class Form_1098_E
     Private Sub AddNewInfo()
 
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim insertNewRecord As New WindowsApplication_1099.Main_1099
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Dim insertNewRecord As New Main_1099
 
             '#####   INSERT INTO MAIN LIST
 
@@ -51,13 +51,13 @@ Friend Class Form_1098_E
         Try
 
             Dim entryId As Long
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             entryId = g_My1099EntriesID
             ' First throws when no row has this Id, so this reaches the catch instead of the
             ' Nothing check.
-            Dim updateNewRecord As WindowsApplication_1099.Main_1099 = _
-            (From c As WindowsApplication_1099.Main_1099 In db.Main_1099 Where c.Id.Equals(entryId)).First
+            Dim updateNewRecord As Main_1099 = _
+            (From c As Main_1099 In db.Main_1099 Where c.Id.Equals(entryId)).First
             If updateNewRecord IsNot Nothing Then
                 updateNewRecord.BoxNumber = cmbBoxNumber.SelectedItem.ToString.ToUpper
                 updateNewRecord.Void = IIf(chkVoid.Checked = True, 1, 0)
@@ -102,11 +102,11 @@ Friend Class Form_1098_E
             Me.txtVendorAddress3.Text = hashVendorTable(c.city) + ", " + hashVendorTable(c.state) + " " + hashVendorTable(c.zip)
 
             '' This is for Query the Database
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             db.ObjectTrackingEnabled = False
             entryId = g_My1099EntriesID
             ' First throws when no row matches, which sends a new entry to the catch below.
-            Dim m1099Record As WindowsApplication_1099.Main_1099 = (From c As WindowsApplication_1099.Main_1099 In db.Main_1099 Where c.Id.Equals(entryId)).First
+            Dim m1099Record As Main_1099 = (From c As Main_1099 In db.Main_1099 Where c.Id.Equals(entryId)).First
             If Not m1099Record Is Nothing Then
                 cmbBoxNumber.Text = m1099Record.BoxNumber
                 chkVoid.Checked = m1099Record.Void
@@ -196,4 +196,27 @@ Friend Class Form_1098_E
         End Try
 
     End Sub
+    ' Keys of the company and vendor tables that RetrieveCompanyInfomation and
+    ' RetrieveVendorInfomation fill (Integer keys, so the lookups find them).
+    Private NotInheritable Class g
+        Public Const Federal_TIN As Integer = 0
+        Public Const BusinessName As Integer = 1
+        Public Const Address1 As Integer = 3
+        Public Const Address2 As Integer = 4
+        Public Const City As Integer = 5
+        Public Const State As Integer = 6
+        Public Const ZipCode As Integer = 7
+        Public Const Phone As Integer = 8
+    End Class
+
+    Private NotInheritable Class c
+        Public Const vendorid As Integer = 0
+        Public Const supplieName As Integer = 1
+        Public Const fein As Integer = 2
+        Public Const streetno As Integer = 3
+        Public Const address1 As Integer = 4
+        Public Const city As Integer = 5
+        Public Const state As Integer = 6
+        Public Const zip As Integer = 7
+    End Class
 End Class

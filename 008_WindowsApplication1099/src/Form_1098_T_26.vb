@@ -1,8 +1,8 @@
 Friend Class Form_1098_T_26
     Private Sub AddNewInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim obj = New WindowsApplication_1099.Main_1099
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Dim obj = New Main_1099
             With obj
                 .VendorID = g_MyVendorID
                 .Year = g_strYear
@@ -64,7 +64,7 @@ Friend Class Form_1098_T_26
 
     Private Sub UpdateInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             ' First throws when no row has this Id, so the catch reports it as a save error.
             Dim oUpdate = (From obj_update In db.Main_1099
@@ -134,7 +134,7 @@ Friend Class Form_1098_T_26
             txtVendorZip.Text = VenHash(7)
 
             'RETRIEVE INFO FROM DATA
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' This context is only for reading; set this before the query runs.
             db.ObjectTrackingEnabled = False
             Dim obj = (From tmpObj In db.Main_1099

@@ -6,9 +6,9 @@ Partial Class Form_1099_B
     ''***********************************************************
     Private Sub AddNewInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim mainTable As WindowsApplication_1099.Main_1099
-            mainTable = New WindowsApplication_1099.Main_1099
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Dim mainTable As Main_1099
+            mainTable = New Main_1099
             mainTable.VendorID = g_MyVendorID
             mainTable.Year = g_strYear
             mainTable.Type1099 = g_My1099Form
@@ -117,7 +117,7 @@ Partial Class Form_1099_B
     Private Sub UpdateInfo()
         Try
             Dim my1099ID As Long
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             my1099ID = g_My1099EntriesID
             ' First throws InvalidOperationException when no row has this Id, and the Catch below
             ' reports it.
@@ -209,7 +209,7 @@ Partial Class Form_1099_B
             txtVendorAddress2.Text = vendorinfo.Item(4)
             txtVendorAddress3.Text = vendorinfo.Item(5) + ", " + vendorinfo.Item(6) + " " + vendorinfo.Item(7)
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' This context only reads the row to fill the controls. UpdateInfo loads the row again
             ' in its own context.
             db.ObjectTrackingEnabled = False

@@ -15,8 +15,8 @@ Partial Class Form_1099_B_26
     ''' </summary>
     Private Sub AddNewInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim tabEntries As New WindowsApplication_1099.Main_1099 With {.VendorID = g_MyVendorID,
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Dim tabEntries As New Main_1099 With {.VendorID = g_MyVendorID,
                                                   .Year = g_strYear,
                                                   .Type1099 = g_My1099Form,
                                                   .BoxNumber = cmbBoxNumber.SelectedItem.ToString.ToUpper & "",
@@ -118,7 +118,7 @@ Partial Class Form_1099_B_26
     ''' </summary>
     Private Sub UpdateInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim lngEntryID As Long = g_My1099EntriesID
 
             ' The context tracks this entity, so the assignments below are what SubmitChanges
@@ -217,7 +217,7 @@ Partial Class Form_1099_B_26
             txtVendorState.Text = VendorInfo.Item(6)
             txtVendorZip.Text = VendorInfo.Item(7)
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' Tracking is off because this context only reads; an entity loaded here cannot be
             ' saved through it.
             db.ObjectTrackingEnabled = False

@@ -4,12 +4,12 @@ Imports WELSANOR.IxroliaClass
 Class Form_1099_C
 
     Private Sub AddNewInfo()
-        Dim newMain As WindowsApplication_1099.Main_1099
+        Dim newMain As Main_1099
 
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
-            newMain = New WindowsApplication_1099.Main_1099
+            newMain = New Main_1099
             newMain.VendorID = g_MyVendorID
             newMain.Year = g_strYear
             newMain.Type1099 = g_My1099Form
@@ -66,7 +66,7 @@ Class Form_1099_C
     Private Sub UpdateInfo()
         Try
             Dim entryID As Long
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             entryID = g_My1099EntriesID
 
@@ -126,7 +126,7 @@ Class Form_1099_C
             txtVendorAddress2.Text = h(4)
             txtVendorAddress3.Text = h(5) + ", " + h(6) + " " + h(7)
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' This context is only read from, so tracking is off. Edits to InfoDetail are never
             ' saved from here.
             db.ObjectTrackingEnabled = False

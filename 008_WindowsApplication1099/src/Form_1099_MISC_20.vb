@@ -127,7 +127,7 @@ Friend Class Form_1099_MISC_20
 
             tmpMyEntryId = g_My1099EntriesID
             Dim newMyEntry As Main_1099 = (_databaseContext.Main_1099 _
-                                                     .Where((Function(p) p.Id.Equals(tmpMyEntryId)))).FirstOrDefault
+                                                     .Where(Function(p) p.Id.Equals(tmpMyEntryId))).FirstOrDefault
 
             ' When no row has this Id, nothing is saved, yet the form still closes.
             If Not newMyEntry Is Nothing Then
@@ -222,7 +222,7 @@ Friend Class Form_1099_MISC_20
 
             tmpMyEntryId = g_My1099EntriesID
             Dim dtMyEntry = (_databaseContext.Main_1099 _
-                                 .Where((Function(p) p.Id.Equals(tmpMyEntryId)))).FirstOrDefault
+                                 .Where(Function(p) p.Id.Equals(tmpMyEntryId))).FirstOrDefault
 
             If Not dtMyEntry Is Nothing Then
 

@@ -13,9 +13,9 @@ Partial Class Form_1099_MISC_22
     Private Sub AddNewInfo()
 
         Try
-            Dim OpenData As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim OpenData As New MyDatabaseContext(g_strConnectionString)
 
-            Dim NewInfo As New WindowsApplication_1099.Main_1099
+            Dim NewInfo As New Main_1099
             With NewInfo
                 .VendorID = g_MyVendorID
                 .Year = g_strYear
@@ -99,7 +99,7 @@ Partial Class Form_1099_MISC_22
     Private Sub UpdateInfo()
 
         Try
-            Dim OpenData As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim OpenData As New MyDatabaseContext(g_strConnectionString)
             Dim UnpackID As Long = CLng(g_My1099EntriesID)
             ' This uses a separate context from RetrieveInfomation because that one reads with
             ' tracking off, and only a tracked row is written back by SubmitChanges.
@@ -176,7 +176,7 @@ Partial Class Form_1099_MISC_22
             txtVendorAddress2.Text = oHash_Vendor(4)
             txtVendorAddress3.Text = oHash_Vendor(5) + ", " + oHash_Vendor(6) + " " + oHash_Vendor(7)
             '=============================================================================================================
-            Dim OpenData As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim OpenData As New MyDatabaseContext(g_strConnectionString)
             OpenData.ObjectTrackingEnabled = False
 
             Dim UnpackID As Long = CLng(g_My1099EntriesID)

@@ -1,4 +1,4 @@
-Imports WindowsApplication_1099.WindowsApplication_1099.MyDatabaseContext
+Imports MyDatabaseContext
 
 ''' <summary>
 ''' Data-entry window for one 1099-MISC record. Text box numbers are one below the stored field
@@ -10,8 +10,8 @@ Friend Class Form_1099_MISC_24
     Private Sub AddNewInfo()
 
         Try
-            Dim db As WindowsApplication_1099.MyDatabaseContext = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim newInformation As New WindowsApplication_1099.Main_1099
+            Dim db As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
+            Dim newInformation As New Main_1099
 
             'System Fields
             newInformation.VendorID = g_MyVendorID
@@ -127,7 +127,7 @@ Friend Class Form_1099_MISC_24
 
     Private Sub UpdateInfo()
         Try
-            Dim db As WindowsApplication_1099.MyDatabaseContext = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
             Dim lngEntriesID As Long = g_My1099EntriesID
 
             ' First throws when no row has this Id rather than returning Nothing. The error
@@ -241,7 +241,7 @@ Friend Class Form_1099_MISC_24
             txtVendorAddress3.Text = htVendor(5) + ", " + htVendor(6) + " " + htVendor(7)
 
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' This context is used only for reading, so change tracking is turned off.
             db.ObjectTrackingEnabled = False
             Dim lngEntriesID As Long = g_My1099EntriesID

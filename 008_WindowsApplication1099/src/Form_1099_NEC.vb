@@ -4,7 +4,7 @@ Friend Class Form_1099_NEC
 
     Private Sub AddNewInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             Dim objNew As New Main_1099
             With objNew
@@ -65,7 +65,7 @@ Friend Class Form_1099_NEC
 
             Dim my1099TranID As Long
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             my1099TranID = CLng(g_My1099EntriesID)
 
             ' First throws when no row has this Id, so control goes to the Catch and the form
@@ -131,7 +131,7 @@ Friend Class Form_1099_NEC
             txtVendorAddress3.Text = htVendor.Item(5) + ", " + htVendor.Item(6) + " " + htVendor.Item(7)
 
             ' update information
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' This context only reads the record, so change tracking is not needed.
             db.ObjectTrackingEnabled = False
             my1099TranID = CLng(g_My1099EntriesID)

@@ -9,7 +9,7 @@ Friend Class Form_1099_Q_25
 
         Try
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             Dim tmpMain As New Main_1099()
 
@@ -92,7 +92,7 @@ Friend Class Form_1099_Q_25
 
             Dim tmpID As Long
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             tmpID = CLng(g_My1099EntriesID)
 
@@ -165,7 +165,7 @@ Friend Class Form_1099_Q_25
                                     tmpVendorHT(6) + "   " + _
                                     tmpVendorHT(7)
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' Tracking is off because this context only reads; changes made through it could not
             ' be submitted.
             db.ObjectTrackingEnabled = False

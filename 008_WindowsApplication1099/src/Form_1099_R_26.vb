@@ -6,11 +6,11 @@ Partial Class Form_1099_R_26
     ''' It has to handle the AddNewInfo scenario.
     ''' </summary>
     Private Sub AddNewInfo()
-        Dim mcontext As WindowsApplication_1099.MyDatabaseContext
-        Dim newEntries As WindowsApplication_1099.Main_1099
+        Dim mcontext As MyDatabaseContext
+        Dim newEntries As Main_1099
         Try
-            mcontext = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            newEntries = New WindowsApplication_1099.Main_1099
+            mcontext = New MyDatabaseContext(g_strConnectionString)
+            newEntries = New Main_1099
             newEntries.VendorID = g_MyVendorID
             newEntries.Year = g_strYear
             newEntries.Type1099 = g_My1099Form
@@ -105,10 +105,10 @@ Partial Class Form_1099_R_26
     ''' </summary>
     Private Sub UpdateInfo()
         Dim myID As Long
-        Dim mcontext As WindowsApplication_1099.MyDatabaseContext
-        Dim updateEntries As WindowsApplication_1099.Main_1099
+        Dim mcontext As MyDatabaseContext
+        Dim updateEntries As Main_1099
         Try
-            mcontext = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            mcontext = New MyDatabaseContext(g_strConnectionString)
             myID = g_My1099EntriesID
             ' A new tracked context is needed here. SubmitChanges writes only changes made to
             ' entities this context loaded.
@@ -170,8 +170,8 @@ Partial Class Form_1099_R_26
         Dim myID As Long
         Dim hshCompanyTable As Hashtable
         Dim hshVendorTable As Hashtable
-        Dim mcontext As WindowsApplication_1099.MyDatabaseContext
-        Dim query As WindowsApplication_1099.Main_1099
+        Dim mcontext As MyDatabaseContext
+        Dim query As Main_1099
         Dim strRoom As String
         Dim strStreet As String
         Try
@@ -200,7 +200,7 @@ Partial Class Form_1099_R_26
             txtVendorState.Text = hshVendorTable(6)
             txtVendorZip.Text = hshVendorTable(7)
 
-            mcontext = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            mcontext = New MyDatabaseContext(g_strConnectionString)
             ' This context is only read. Saving goes through UpdateInfo, which opens its own
             ' context.
             mcontext.ObjectTrackingEnabled = False

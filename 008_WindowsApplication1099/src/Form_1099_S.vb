@@ -2,8 +2,8 @@ Friend Class Form_1099_S
 
     Private Sub AddNewInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim info = New WindowsApplication_1099.Main_1099
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Dim info = New Main_1099
             info.VendorID = g_MyVendorID
             info.Year = g_strYear
             info.Type1099 = g_My1099Form
@@ -52,7 +52,7 @@ Friend Class Form_1099_S
     End Function
     Private Sub UpdateInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim entryId As Long = g_My1099EntriesID
             Dim info = (From q In db.Main_1099 _
                         Where q.Id.Equals(entryId)).First
@@ -104,7 +104,7 @@ Friend Class Form_1099_S
             txtVendorAddress3.Text = _oVendor(5) + " " + _oVendor(6) + "," + _oVendor(7)
 
             'Show Information 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' This context only reads, so change tracking is turned off.
             db.ObjectTrackingEnabled = False
             Dim entryId As Long = g_My1099EntriesID 'Getting the primary key of the record

@@ -2,8 +2,8 @@ Friend Class Form_1099_SA
 
     Private Sub AddNewInfo()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim addnew1099 As New WindowsApplication_1099.Main_1099
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Dim addnew1099 As New Main_1099
             With addnew1099
                 .VendorID = g_MyVendorID
                 .Year = g_strYear
@@ -56,7 +56,7 @@ Friend Class Form_1099_SA
     Private Sub UpdateInfo()
         Try
             Dim field1099ID As Long = g_My1099EntriesID
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim update1099 = db.Main_1099.Where(Function(p) p.Id.Equals(field1099ID)).First
             If Not update1099 Is Nothing Then
                 With update1099
@@ -105,7 +105,7 @@ Friend Class Form_1099_SA
             txtVendorAddress3.Text = Retrieve1099VendorInfo.Item(5) + ", " + Retrieve1099VendorInfo.Item(6) + " " + Retrieve1099VendorInfo.Item(7)
 
             'Add From my1099 database.
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' Read-only load; this context does not track the entity for changes.
             db.ObjectTrackingEnabled = False
             Dim field1099ID As Long = g_My1099EntriesID

@@ -16,8 +16,8 @@ Partial Friend Class Form_1099_S_26
 
         Try
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
-            Dim info = New WindowsApplication_1099.Main_1099()
+            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Dim info = New Main_1099()
 
 
             With info
@@ -87,7 +87,7 @@ Partial Friend Class Form_1099_S_26
         Try
 
             Dim lngEntriesID As Long
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             lngEntriesID = g_My1099EntriesID
 
@@ -141,9 +141,9 @@ Partial Friend Class Form_1099_S_26
 
     Private Sub RetrieveInfomation()
 
-        Dim db As WindowsApplication_1099.MyDatabaseContext
+        Dim db As MyDatabaseContext
         Dim strStreet As String = "", strRoom As String = ""
-        Dim info As WindowsApplication_1099.Main_1099
+        Dim info As Main_1099
 
         Try
 
@@ -176,7 +176,7 @@ Partial Friend Class Form_1099_S_26
             Me.txtVendorState.Text = CStr(htVendor(6))
             Me.txtVendorZip.Text = CStr(htVendor(7))
 
-            db = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            db = New MyDatabaseContext(g_strConnectionString)
             ' Tracking is off because this context only reads. Entities loaded here cannot be
             ' submitted through it.
             db.ObjectTrackingEnabled = False

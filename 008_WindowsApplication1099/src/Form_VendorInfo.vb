@@ -10,9 +10,9 @@ Friend Class Form_VendorInfo
 
     Private Sub AddNewVendor()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             'Address Information
-            Dim AddressData As New WindowsApplication_1099.Main_AddressInfo
+            Dim AddressData As New Main_AddressInfo
             AddressData.ContactPerson = "" & ""
             Dim securityMgr As New WELSANOR.MainSecurityManager
 
@@ -31,7 +31,7 @@ Friend Class Form_VendorInfo
             db.Main_AddressInfo.InsertOnSubmit(AddressData)
             db.SubmitChanges()
             '=========================================================== Adding the VENDOR
-            Dim VendorData As New WindowsApplication_1099.Main_Vendors
+            Dim VendorData As New Main_Vendors
             VendorData.VendorID = "" & txtID.Text & ""
             ' This Id is read only after the address SubmitChanges above, so the address insert
             ' must stay first.
@@ -56,7 +56,7 @@ Friend Class Form_VendorInfo
 
     Private Sub UpdateVendor()
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim vendorId As String = g_MyVendorID
             Dim securityMgr As New WELSANOR.MainSecurityManager
             ' First throws when no vendor matches. The empty Catch then ends the sub without
@@ -117,9 +117,9 @@ Friend Class Form_VendorInfo
     End Sub
     'Retrieve Data from DB
     Private Sub RetrieveVendorsInfomation()
-        Dim mRecord As WindowsApplication_1099.Main_Vendors
+        Dim mRecord As Main_Vendors
         Try
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim vendorId As String = g_MyVendorID
             ' First throws when no row matches, and the Catch falls back to the first state and
             ' form type.

@@ -20,7 +20,7 @@ Partial Module Module_1099
         ' Starting at "0" makes the final Val yield 0 whenever no case below assigns a value.
         strValue = "0"
 
-        Dim context = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+        Dim context = New MyDatabaseContext(g_strConnectionString)
         ' Nothing is changed or submitted here, so entities need no change tracking.
         context.ObjectTrackingEnabled = False
 

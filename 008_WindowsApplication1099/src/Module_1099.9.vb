@@ -12,10 +12,10 @@ Module Module_1099
 
         Try
 
-            Dim ctx As New WindowsApplication_1099.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim ctx As New MyDatabaseContext(Utility.g_strConnectionString)
             ' Single needs exactly one matching row. With none or several it throws before
             ' DeleteOnSubmit, so nothing is deleted.
-            Dim main1099 As WindowsApplication_1099.Main_1099 = ctx.Main_1099.Where(Function(x) x.Year.Equals(Utility.g_strYear) AndAlso _
+            Dim main1099 As Main_1099 = ctx.Main_1099.Where(Function(x) x.Year.Equals(Utility.g_strYear) AndAlso _
             x.VendorID.Equals(VendorID) AndAlso x.Type1099.Equals(str1099Form)).Single()
             ctx.Main_1099.DeleteOnSubmit(main1099)
             ctx.SubmitChanges()
@@ -43,5 +43,18 @@ Module Module_1099
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' What the General Ledger holds for the vendor on one account in the selected year: the ledger
+    ''' lines of the account whose entry names the vendor, debits less credits.
+    ''' </summary>
+    Friend Function RetrieveVendorTotalAmount(ByVal AccountID As Long, ByVal VendorID As Long) As Decimal
+        Dim ctx As New MyDatabaseContext(Utility.g_strConnectionString)
+        ctx.ObjectTrackingEnabled = False
+        Dim lines = (From d In ctx.GL_LedgerDetails Join l In ctx.GL_Ledger On d.IdLedger Equals l.Id
+                     Where d.IdAccount = AccountID And l.IdVendor = VendorID And l.EntryDate.Value.Year = Utility.g_strYear
+                     Select d.Amount, d.Credit).ToList
+        Return lines.Sum(Function(d) If(d.Credit, -1, 1) * If(d.Amount, 0))
+    End Function
 
 End Module

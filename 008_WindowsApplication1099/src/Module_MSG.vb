@@ -8,7 +8,7 @@ Module Module_MSG
     ''' Shows one numbered standard message. ID 0 shows the caller's text, which is ".." when none
     ''' is given. An ID outside 0 to 8 leaves the text empty, so a blank box still appears.
     ''' </summary>
-    Friend Sub DORVOLIOMessageBoxShow(ByVal intMsgID As Integer, Optional ByVal strMessage As String = "..")
+    Friend Sub AMEMessageBoxShow(ByVal intMsgID As Integer, Optional ByVal strMessage As String = "..")
         Dim strMsg As String = String.Empty
 
         Select Case intMsgID

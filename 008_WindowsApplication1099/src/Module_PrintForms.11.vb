@@ -64,11 +64,11 @@ Partial Module Module_PrintForms
             StringFormat1.LineAlignment = StringAlignment.Center
             StringFormat1.Alignment = StringAlignment.Near
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
             RectangleF1 = New RectangleF(x, y, 1000, 25)
 
             Dim Main_1099_instance As Object
-            Dim Main_Vendors As WindowsApplication_1099.Main_Vendors
+            Dim Main_Vendors As Main_Vendors
             Dim fkey As Long = 0
 
             ' Column 1 holds the Main_1099 Id and column 2 the selection flag. Rows hidden by a

@@ -91,9 +91,9 @@ Partial Module Module_PrintForms
         Try
             stringFormat.LineAlignment = StringAlignment.Center
             stringFormat.Alignment = StringAlignment.Near
-            Dim dbTest As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim dbTest As New MyDatabaseContext(g_strConnectionString)
             Dim theobject_1099 As Object
-            Dim thevendor_1099 As WindowsApplication_1099.Main_Vendors
+            Dim thevendor_1099 As Main_Vendors
             ' The band is 1000 by 25 points and the text is centred vertically in it. Each Y below
             ' is therefore the top of a band, and the text centre sits 12.5 points lower.
             bkplaneRect = New RectangleF(x, y, 1000, 25)

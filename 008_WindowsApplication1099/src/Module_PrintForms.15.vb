@@ -86,7 +86,7 @@ Partial Module Module_PrintForms
             my_format.Alignment = StringAlignment.Near
 
             ' open the connection to the database
-            Dim ctx As New WindowsApplication_1099.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim ctx As New MyDatabaseContext(Utility.g_strConnectionString)
             Dim obj As Object
 
             ' Each field is a 1000 x 25 band. Because LineAlignment is Center, text is centred

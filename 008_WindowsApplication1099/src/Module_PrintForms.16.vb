@@ -106,7 +106,7 @@ Partial Module Module_PrintForms
             m_formatStringCenter.Alignment = StringAlignment.Near
 
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             ' Each field goes into a 1000 x 25 band with vertical centering. The text is centered
             ' about 12.5 units below m_rect.Y, so every Y below is the top of a band, not a

@@ -53,9 +53,9 @@ Partial Module Module_PrintForms
         rect = C1PdfDocument1.PageRectangle
         Dim printPDFFormat As StringFormat = New StringFormat()
         Dim securityManager As New WELSANOR.MainSecurityManager()
-        Dim dbContext As Global.WindowsApplication_1099.WindowsApplication_1099.MyDatabaseContext
+        Dim dbContext As MyDatabaseContext
         Dim obj As Object
-        Dim obj2 As Global.WindowsApplication_1099.WindowsApplication_1099.Main_Vendors
+        Dim obj2 As Main_Vendors
         Dim abc As String
         Dim abc1 As String
         Dim intCounter As Integer = 0
@@ -64,7 +64,7 @@ Partial Module Module_PrintForms
             Dim lngId1099 As Long
             printPDFFormat.LineAlignment = StringAlignment.Center
             printPDFFormat.Alignment = StringAlignment.Near
-            dbContext = New Global.WindowsApplication_1099.WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            dbContext = New MyDatabaseContext(g_strConnectionString)
             ' With LineAlignment Center, each string is centred vertically in a 25-unit band that
             ' starts at rect.Y, so the offsets place the middle of that band, not the top of the
             ' text.

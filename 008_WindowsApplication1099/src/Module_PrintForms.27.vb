@@ -69,7 +69,7 @@ Partial Module Module_PrintForms
             format1.LineAlignment = StringAlignment.Center
             format1.Alignment = StringAlignment.Near
 
-            Dim WindowsApplication1_db As New Global.WindowsApplication_1099.WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim WindowsApplication1_db As New MyDatabaseContext(g_strConnectionString)
             Dim m_main_1099 As Object
             ' A width of 1000 lets a string run to the page edge instead of wrapping inside its
             ' box.

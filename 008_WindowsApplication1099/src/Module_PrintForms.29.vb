@@ -163,10 +163,10 @@ Partial Module Module_PrintForms
                         rec.X = x + 173
                         ' IIf evaluates both branches, so every field named in these IIf calls is
                         ' read even when it is not printed.
-                        strAcc = IIf(result.CorrectedReturnForThisYear, corrected_return, "")
+                        strAcc = IIf(result.Corrected, corrected_return, "")
                         If need_address_string Then C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 231
-                        strAcc = IIf(result.CheckBox, checked, "")
+                        strAcc = IIf(result.Void, checked, "")
                         C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 45
@@ -177,8 +177,8 @@ Partial Module Module_PrintForms
                         ' Val gives 0 for blank or non-numeric text, so zero, negative and
                         ' unreadable amounts leave the box empty. For example, 1234.5 prints as
                         ' "1,234.50".
-                        If Val(result.B1GrossDistribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B1GrossDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field1), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
@@ -196,8 +196,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company.Item(5) + " " + ht_company.Item(6) + ", " + ht_company.Item(7), drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(result.B2aTaxableAmount) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B2aTaxableAmount), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field2), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.Y = y + 110 + gap * RowCounter
@@ -205,12 +205,12 @@ Partial Module Module_PrintForms
                         ' When the flag is False the stored text is printed, and when it is True
                         ' the box stays blank. The same inverted sense applies to the
                         ' capital-gain, second-TIN and FATCA fields below.
-                        strAcc = IIf(result.CheckBoxTotalDistribution = False, result.B2bTotalDistribution, "")
+                        strAcc = result.Field3
                         C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 447
 
-                        strAcc = IIf(result.CheckBoxCapitalGainDistribution = False, result.B2cCapitalGainDistribution, "")
+                        strAcc = result.Field4
                         C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 45
@@ -224,13 +224,13 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_MainSecurityManager.StringDecrypt(mVendor.FederalID, g_MSGText), drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(result.B4FederalIncomeTaxWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B4FederalIncomeTaxWithheld), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field6), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
-                        If Val(result.B13StateTaxWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B13StateTaxWithheld), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field15), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
@@ -238,15 +238,15 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(mVendor.VendorName, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(result.B5Section199ADividends) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B5Section199ADividends), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field7), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
                         ' State ID numbers are zero-padded to ten digits. For example, 12345
                         ' prints as "0000012345".
-                        If Val(result.B14StateIDNumber) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B14StateIDNumber), "#0000000000"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field16), "#0000000000"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.Y = y + 230 + gap * RowCounter
@@ -266,107 +266,105 @@ Partial Module Module_PrintForms
                         rec.Y = y + 245 + gap * RowCounter
 
                         rec.X = x + 45 + 318
-                        strAcc = IIf(result.CheckBox2nd = False, result.Address_Change_2nd_TIN_Not, "")
+                        strAcc = result.Field10
                         C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        C1PdfDocument1.DrawString(result.B6NetUnrealizedAppreciation, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field8, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 405
-                        If Val(result.B15StateIDNumber) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B15StateIDNumber), "#0000000000"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field19), "#0000000000"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45 + 411
-                        C1PdfDocument1.DrawString(result.B10, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field27, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 45
                         rec.Y = y + 267 + gap * RowCounter
                         C1PdfDocument1.DrawString(mVendor.Main_AddressInfo.City + ", " + mVendor.Main_AddressInfo.State + " " + mVendor.Main_AddressInfo.Zip, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 45 + 290
-                        C1PdfDocument1.DrawString(result.B11, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field28, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 405
-                        If Val(result.B16StateDistribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B16StateDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field17), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 290 + gap * RowCounter
 
                         rec.X = x + 305
-                        If Val(result.B7DistributionCode) > 0 Then
+                        If Val(result.Field9) > 0 Then
                             ' Distribution codes print as at least two digits, so 7 becomes "07".
                             ' Non-numeric codes give 0 through Val and are not printed.
-                            C1PdfDocument1.DrawString(Format(Val(result.B7DistributionCode), "#00"), drawFont, Brushes.Black, rec, sf)
+                            C1PdfDocument1.DrawString(Format(Val(result.Field9), "#00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
-                        C1PdfDocument1.DrawString(result.B17LocalIncomeTax, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field21, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 45 + 460
 
-                        If Val(result.B17LocalDistribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B17LocalDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field23), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 305 + gap * RowCounter
 
-                        If Val(result.B8) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B8), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field11), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 165
-                        C1PdfDocument1.DrawString(result.B9aPercentTotalDistribution, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field13, drawFont, Brushes.Black, rec, sf)
 
                         ' The FATCA box is drawn only for tax years after 2015.
                         If Utility.g_strYear > 2015 Then
                             rec.X = x + 247
-                            strAcc = IIf(result.CheckBoxFatcaFiling = False, result.FatcaFilingRequirement, "")
+                            strAcc = result.Field29
                             C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
 
                         End If
 
                         rec.X = x + 305
-                        If Val(result.B12BondTaxCreditEligible) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B12BondTaxCreditEligible), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field18), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
-                        C1PdfDocument1.DrawString(result.B18LocalIncomeTax, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field24, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 45 + 460
-                        If Val(result.B18LocalDistribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B18LocalDistribution), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field26) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field26), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 325 + gap * RowCounter
                         rec.X = x + 305
-                        If Val(result.B12EmployeeContributions) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B12EmployeeContributions), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field14), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
-                        C1PdfDocument1.DrawString(result.B10Year, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field22, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 45 + 460
-                        If Val(result.B12DeemedDistributions) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B12DeemedDistributions), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field20), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 340 + gap * RowCounter
                         C1PdfDocument1.DrawString(mVendor.VendorID, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 305
-                        If Val(result.B12) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B12), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If Val(result.Field12) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(result.Field12), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
                         rec.X = x + 405
-                        C1PdfDocument1.DrawString(result.B18, drawFont, Brushes.Black, rec, sf)
+                        C1PdfDocument1.DrawString(result.Field25, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 45 + 460
 
-                        If Val(result.B12a) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.B12a), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
-                        End If
+                        C1PdfDocument1.DrawString(result.Field30, drawFont, Brushes.Black, rec, sf)
 
                     End If
                 ' This counts a slot for every record that was found, because it sits outside the

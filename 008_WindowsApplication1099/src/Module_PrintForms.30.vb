@@ -82,7 +82,7 @@ Partial Module Module_PrintForms
             PrintFormat.LineAlignment = StringAlignment.Center
             PrintFormat.Alignment = StringAlignment.Near
 
-            Dim db = New WindowsApplication_1099.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
 
             PrintRectangle = New RectangleF(x, y, 1000, 25)
 
@@ -100,12 +100,12 @@ Partial Module Module_PrintForms
 
                 If Not _Main1099 Is Nothing Then
                     Dim oCompany As New clsCompany
-                    oCompany.strCompanyId = _Main1099.CompanyID.ToString
+                    oCompany.strCompanyId = g_strMyCompanyID
 
                     Dim strFederalID As String = String.Empty
                     Dim strRoomNo As String = String.Empty
 
-                    Dim _Vendor = db.Main_Vendors.Where(Function(p) p.Id.Equals(_Main1099.VendorBaseID)).First
+                    Dim _Vendor = db.Main_Vendors.Where(Function(p) p.Id.Equals(_Main1099.VendorID)).First
 
                     If Not _Vendor Is Nothing Then
                         ' Each page holds two records (RowCount). The third record starts a new
@@ -131,7 +131,7 @@ Partial Module Module_PrintForms
                         ' IIf evaluates both branches and converts the amount to Boolean. A zero
                         ' amount prints blank, and a nonzero one prints as stored, without the
                         ' 0.00 format used for the other amounts.
-                        strData = IIf(_Main1099.GrossAmount, _Main1099.GrossAmount, "")
+                        strData = IIf(_Main1099.Field1, _Main1099.Field1, "")
 
                         If bHasState_Fed = True Then
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
@@ -139,7 +139,7 @@ Partial Module Module_PrintForms
 
                         'Box 2
                         PrintRectangle.X = x + 231
-                        strData = IIf(_Main1099.TaxableAmount, _Main1099.TaxableAmount, "")
+                        strData = IIf(_Main1099.Field2, _Main1099.Field2, "")
                         C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         'Fedeal ID.
@@ -154,8 +154,8 @@ Partial Module Module_PrintForms
                         PrintRectangle.X = x + 305
                         ' Val reads only the leading numeric part. Zero, negative, empty or
                         ' non-numeric values print nothing. Val("1234.5") prints as "1234.50".
-                        If Val(_Main1099.FederalTaxWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.FederalTaxWithheld), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field6), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Address
@@ -171,8 +171,8 @@ Partial Module Module_PrintForms
                         'Box 5
                         PrintRectangle.Y = y + 83 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.EmployeeContribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.EmployeeContribution), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field7), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Company Name
@@ -189,21 +189,21 @@ Partial Module Module_PrintForms
                             PrintRectangle.X = x + 362
                             ' Box 6 prints an amount only when Box14 is "6", and the next field
                             ' only when Box14 is "7". Otherwise both print blank.
-                            strData = IIf(_Main1099.Box14 = "6", _Main1099.Box14AmountsTreatedAsIRADistribution, "")
+                            strData = _Main1099.Field3
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                             PrintRectangle.X = x + 447
-                            strData = IIf(_Main1099.Box14 = "7", _Main1099.Box14StatutoryEmployee, "")
+                            strData = _Main1099.Field4
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         Else
                             'Box 6
                             PrintRectangle.Y = y + 105 + nJumpLines * RecordCount
                             PrintRectangle.X = x + 360
-                            strData = IIf(_Main1099.Box14 = "6", _Main1099.Box14AmountsTreatedAsIRADistribution, "")
+                            strData = _Main1099.Field3
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                             PrintRectangle.X = x + 447
-                            strData = IIf(_Main1099.Box14 = "7", _Main1099.Box14StatutoryEmployee, "")
+                            strData = _Main1099.Field4
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
@@ -219,13 +219,13 @@ Partial Module Module_PrintForms
                         'Box 7
                         PrintRectangle.X = x + 305
                         PrintRectangle.Y = y + 140 + nJumpLines * RecordCount
-                        If Val(_Main1099.DistributionCode) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.DistributionCode), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field9), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        If Val(_Main1099.StateTaxWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.StateTaxWithheld), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field15), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Vendor Information *****************************************
@@ -243,13 +243,13 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_Vendor.VendorName, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.StateTaxWithheld_A) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.StateTaxWithheld_A), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field18), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        If Val(_Main1099.StateDistributionCode_A) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.StateDistributionCode_A), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field20), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
 
@@ -285,8 +285,8 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
                         PrintRectangle.X = x + 435
-                        If Val(_Main1099.FATCA_Requirement) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.FATCA_Requirement), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field29) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field29), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.Y = y + 243 + nJumpLines * RecordCount
@@ -294,12 +294,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_Vendor.Main_AddressInfo.City, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.CityTaxWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.CityTaxWithheld), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field21) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field21), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 445
-                        C1PdfDocument1.DrawString(_Main1099.LocalityName, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field22, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.Y = y + 267 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 45
@@ -308,72 +308,72 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(_Vendor.Main_AddressInfo.Zip), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 335
-                        C1PdfDocument1.DrawString(_Main1099.State, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field16, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 405
-                        If Val(_Main1099.LocalIncomeTax) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.LocalIncomeTax), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field24) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field24), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Second State
                         PrintRectangle.Y = y + 290 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.SecondStateDistCode) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.SecondStateDistCode), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field31) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field31), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        C1PdfDocument1.DrawString(_Main1099.SecondState, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field19, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 505
-                        If Val(_Main1099.SecondStateIncomeTax) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.SecondStateIncomeTax), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field17), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Box 10
                         PrintRectangle.Y = y + 305 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 45
-                        If Val(_Main1099.TotalDistribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.TotalDistribution), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field27) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field27), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 165
-                        C1PdfDocument1.DrawString(_Main1099.Other, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field11, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         'Box 9a
                         PrintRectangle.X = x + 247
-                        strData = IIf(_Main1099.TotalEmployeeContributions, _Main1099.TotalEmployeeContributions, "")
+                        strData = IIf(_Main1099.Field13, _Main1099.Field13, "")
                         C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         'Box 9b
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.EmployerContribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.EmployerContribution), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field14), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        C1PdfDocument1.DrawString(_Main1099.Box14, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field12, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         ' x + 45 + 460 equals x + 505, the same right-hand column as the
                         ' second-state income tax.
                         PrintRectangle.X = x + 45 + 460
-                        If Val(_Main1099.Box15) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Box15), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat) 'HealthSaving
+                        If Val(_Main1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field5), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat) 'HealthSaving
                         End If
 
                         'Distribution Code
                         PrintRectangle.Y = y + 325 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.IRREndowmentContract) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.IRREndowmentContract), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field8) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field8), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        C1PdfDocument1.DrawString(_Main1099.CodeDistribution, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field32, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 45 + 460
-                        If Val(_Main1099.Box22) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Box22), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field26) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field26), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 45
@@ -381,19 +381,19 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_Vendor.VendorID, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 225
-                        C1PdfDocument1.DrawString(_Main1099.NamePlanAdminstartor, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field25, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Box23) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Box23), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field23), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        C1PdfDocument1.DrawString(_Main1099.PhoneNumber, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        C1PdfDocument1.DrawString(_Main1099.Field30, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 45 + 460
-                        If Val(_Main1099.FirstYearOfDesignated_Roth_Contribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.FirstYearOfDesignated_Roth_Contribution), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If Val(_Main1099.Field28) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field28), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                     End If

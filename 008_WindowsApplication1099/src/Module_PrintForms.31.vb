@@ -53,7 +53,7 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
             rc = New RectangleF(x, y, 1000, 25)
 
             id_1099 = 0

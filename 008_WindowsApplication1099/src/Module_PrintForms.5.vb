@@ -58,7 +58,7 @@ Partial Module Module_PrintForms
             sFormat.LineAlignment = StringAlignment.Center
             sFormat.Alignment = StringAlignment.Near
 
-            Dim c1_context As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim c1_context As New MyDatabaseContext(g_strConnectionString)
             ' go to start location of the first field
             l_rect = New RectangleF(x, y, 1000, 25)
 
@@ -81,7 +81,7 @@ Partial Module Module_PrintForms
 
                     Dim l_vendorId As String = l_result_main.VENDOR.ToString
 
-                    Dim l_result_vendors As WindowsApplication_1099.Main_Vendors = (From c In c1_context.Main_Vendors Where c.Id.Equals(l_vendorId)).First
+                    Dim l_result_vendors As Main_Vendors = (From c In c1_context.Main_Vendors Where c.Id.Equals(l_vendorId)).First
 
                     If l_result_vendors IsNot Nothing Then
 

@@ -60,7 +60,7 @@ Partial Module Module_PrintForms
         Try
             sf1.LineAlignment = StringAlignment.Center
             sf1.Alignment = StringAlignment.Near
-            Dim db = New WindowsApplication_1099.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
 
             r1 = New RectangleF(x, y, 1000, 25)
 

@@ -73,7 +73,7 @@ Partial Module Module_PrintForms
                 .Alignment = StringAlignment.Near
             End With
 
-            Dim db As New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim strText As String = ""
 
             rc = New RectangleF(x, y, 1000, 25)

@@ -87,7 +87,7 @@ Partial Module Module_PrintForms
             sf_center.Alignment = StringAlignment.Near
 
 
-            Dim db = New WindowsApplication_1099.MyDatabaseContext(g_strConnectionString)
+            Dim db = New MyDatabaseContext(g_strConnectionString)
             rectF1 = New System.Drawing.RectangleF(x, y, 1000, 25)
 
             iid = 0
