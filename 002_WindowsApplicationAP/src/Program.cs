@@ -1,4 +1,6 @@
 using System;
+using System.Data.Common;
+using System.IO;
 using System.Linq;
 using System.Windows.Forms;
 
@@ -12,29 +14,50 @@ namespace WindowsApplication_AP
         [STAThread]
         private static void Main(string[] args)
         {
-            string homePath = String.Empty;
-            string connString = String.Empty;
-            string appConnString = String.Empty;
-            string userProfile = String.Empty;
-            string adBasePath = String.Empty;
-            string company = String.Empty;
+            string companyId = String.Empty;
+            string connectionString = String.Empty;
+            string visualStyle = String.Empty;
+            string dataPath = String.Empty;
+            string expirationDate = String.Empty;
+            string apVersion = String.Empty;
 
             // Any non-empty argument list must hold at least six values, or the indexing below
             // throws; with no arguments the form receives empty strings throughout.
             if (args.Count() != 0)
             {
-                homePath = args[0];
-                connString = args[1];
-                appConnString = args[2];
-                userProfile = args[3];
-                adBasePath = args[4];
-                company = args[5];
+                companyId = args[0];
+                connectionString = args[1];
+                visualStyle = args[2];
+                dataPath = args[3];
+                expirationDate = args[4];
+                apVersion = args[5];
             }
+
+            CreateCompanyDatabase(connectionString);
 
             Application.EnableVisualStyles();
             // This must run before any window is created, or it throws.
             Application.SetCompatibleTextRenderingDefault(false);
-            Application.Run(new frmAPMain(homePath, connString, appConnString, userProfile, adBasePath, company));
+            Application.Run(new frmAPMain(companyId, connectionString, visualStyle, dataPath, expirationDate, apVersion));
+        }
+
+        /// <summary>
+        /// Creates the company database from the data model when the file named in the connection
+        /// string is absent.
+        /// </summary>
+        private static void CreateCompanyDatabase(string connectionString)
+        {
+            if (connectionString == String.Empty) return;
+            DbConnectionStringBuilder builder = new DbConnectionStringBuilder { ConnectionString = connectionString };
+            if (!builder.ContainsKey("Data Source")) return;
+            string file = (string)builder["Data Source"];
+            if (File.Exists(file)) return;
+            string folder = Path.GetDirectoryName(file);
+            if (!String.IsNullOrEmpty(folder)) Directory.CreateDirectory(folder);
+            using (MyDatabaseContext db = new MyDatabaseContext(connectionString))
+            {
+                db.CreateDatabase();
+            }
         }
     }
 }

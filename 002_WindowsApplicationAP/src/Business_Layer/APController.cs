@@ -116,6 +116,13 @@ namespace WindowsApplication_AP.Business_Layer
             return apDB.UpdateGLSetup(glSetup);
         }
 
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        public int SaveGLSetup(GLSetup glSetup)
+        {
+            // Insert path for the GL setup; an existing setup goes through UpdateGLSetup.
+            return apDB.WriteGLSetup(glSetup);
+        }
+
 
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public List<InvoiceRpt> PopulatedAPLedgerInvoices(DateTime startDate, DateTime endDate)

@@ -5,9 +5,6 @@ using System.Data.SqlServerCe;
 using System.Data.SqlClient;
 using System.Linq;
 using System.Windows.Forms;
-using WindowsApplication_AP.BaseModules.FunctionalModules;
-using WindowsApplication_AP.Controller;
-using WindowsApplication_AP.GlobalDataManager;
 
 namespace WindowsApplication_AP.Business_Layer
 {

@@ -32,8 +32,8 @@ namespace WindowsApplication_AP.Business_Layer
                                        // to bool; a null Recurring, or PostedToGL when it is null,
                                        // makes the query throw, and the message box shows instead
                                        // of any rows.
-                                       balance = x.Balance,
-                                       originalAmount = x.OriginalAmount,
+                                       balance = (decimal)x.Balance,
+                                       originalAmount = (decimal)x.OriginalAmount,
                                        dueDate = x.DueDate,
                                        id = x.Id,
                                        datePostedGL = x.DatePostedGL,
@@ -78,7 +78,7 @@ namespace WindowsApplication_AP.Business_Layer
                             {
                                 invoiceDate = x.InvoiceDate,
                                 invoiceNumber = x.InvoiceNum,
-                                amount = x.OriginalAmount,
+                                amount = (decimal)x.OriginalAmount,
                                 dueDate = x.DueDate,
                                 idVendor = (long)(x.IdVendor == null ? 0 : x.IdVendor),
                                 vendorId = GetVendorId(x.IdVendor),

@@ -1,4 +1,3 @@
-using mainAP.Forms_UI;
 using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;

@@ -7,7 +7,6 @@ using System.Dynamic;
 using System.Linq;
 using System.Linq.Expressions;
 using System.Windows.Forms;
-using WindowsApplication_AP.Logic_Layer;
 
 namespace WindowsApplication_AP.Business_Layer
 {

@@ -5,7 +5,6 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
 using System.Data;
-using WindowsApplication_AP.Trns_programfiles;
 
 namespace WindowsApplication_AP.Business_Layer
 {

@@ -60,7 +60,7 @@ namespace WindowsApplication_AP.Business_Layer
             return mainCheckingAccount;
         }
 
-        public void UpdateCOA(DTO.ChartOfAccounts coa)
+        public void UpdateCOA(ChartOfAccounts coa)
         {
 
             try
@@ -96,7 +96,7 @@ namespace WindowsApplication_AP.Business_Layer
 
         }
 
-        public void updateAPSysInfo(DTO.APSysInfo apSysInfo)
+        public void updateAPSysInfo(APSysInfo apSysInfo)
         {
 
             try
@@ -124,7 +124,7 @@ namespace WindowsApplication_AP.Business_Layer
 
         }
 
-        public void UpdateAPSetup(DTO.APSetup setup)
+        public void UpdateAPSetup(APSetup setup)
         {
 
             try
@@ -167,7 +167,7 @@ namespace WindowsApplication_AP.Business_Layer
 
         }
 
-        public void UpdateAPLedger(DTO.APLedger apLedger)
+        public void UpdateAPLedger(APLedger apLedger)
         {
 
             try
@@ -217,7 +217,7 @@ namespace WindowsApplication_AP.Business_Layer
 
         }
 
-        public void UpdateAPPayments(DTO.APPayments apPayment)
+        public void UpdateAPPayments(APPayments apPayment)
         {
 
             try

@@ -154,7 +154,7 @@ namespace WindowsApplication_AP.Business_Layer
             if (idVendor == 0 || idVendor == null)
                 return string.Empty;
 
-            var query = vendors.Find(m => m.Id == idVendor);
+            var query = vendors.Find(m => m.id == idVendor);
             if (query != null)
                 return query.vendorID;
 
@@ -165,7 +165,7 @@ namespace WindowsApplication_AP.Business_Layer
             if (idVendor == 0 || idVendor == null)
                 return string.Empty;
 
-            var query = vendors.Find(m => m.Id == idVendor);
+            var query = vendors.Find(m => m.id == idVendor);
             if (query != null)
                 return query.vendorName;
 
@@ -180,7 +180,7 @@ namespace WindowsApplication_AP.Business_Layer
             if(idVendor == null)
                 return vendorItemDescription;
 
-            var query = vendors.Find(m => m.Id == idVendor);
+            var query = vendors.Find(m => m.id == idVendor);
             if (query != null)
                 return query.vendorName;
 

@@ -12,7 +12,6 @@ using System.Linq;
 using System.Windows.Forms;
 using C1.Win.C1Command;
 using Xml = System.Xml;
-using WindowsApplication_AP.AP_DataSetTableAdapters;
 using WindowsApplication_AP.Business_Layer;
 using System.Data.Linq;
 

@@ -11,7 +11,6 @@ using ErikEJ.SqlCe;
 
 using System.Data.Common;
 
-using AME;
 using WindowsApplication_AP.Business_Layer;
 
 namespace WindowsApplication_AP.Business_Layer

@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using WindowsApplication_AP.Data_Layer;
 using System.Windows.Forms;
 
 namespace WindowsApplication_AP.Business_Layer

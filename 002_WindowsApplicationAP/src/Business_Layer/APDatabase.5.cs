@@ -51,23 +51,23 @@ namespace WindowsApplication_AP.Business_Layer
                 this.db = new MyDatabaseContext(this.connectionString);
                 // The join runs in memory over the ledger list, so each ledger row pairs with
                 // every detail line sharing its LedgerId; a ledger with three detail lines yields
-                // three report rows, one per line's credit amount.
+                // three report rows, one per line.
                 list= (from l in ledgers
-                         join gl in db.GL_LedgerDetails on l.id equals gl.LedgerId 
-                         join coa in db.GL_ChartOfAccounts on gl.ChartOfAccountsId equals coa.ChartId
-                         where coa.DepartmentId != options.idDepartment
-                         orderby coa.DepartmentId
+                         join gl in db.GL_LedgerDetails on l.id equals gl.IdLedger 
+                         join coa in db.GL_ChartOfAccounts on gl.IdAccount equals coa.Id
+                         orderby gl.IdDepartment
                          select new ReportData
                          {
-                             invoiceNumber = l.invoiceNumber,
+                             checkNumber = l.invoiceNumber,
                              entryDate = GetDate(l.entryDate),
                              description = GetDescription(l.idVendor, l.additionalEntryDesc),
-                             dept = GetDept(l.idDepartment),
-                             fromModule = l.fromModule,
+                             dept = GetDept(gl.IdDepartment),
                              idLedger = l.id,
-                             fromModuleDescription = "",
+                             idDept = gl.IdDepartment == null ? 0 : (long)gl.IdDepartment,
+                             accountNumber = coa.AccountNumber == null ? 0 : (float)coa.AccountNumber,
                              idVendor = l.idVendor == null ? 0 : (long)l.idVendor,
-                             paidAmount = gl.CreditAmount == null ? 0 : (decimal)gl.CreditAmount
+                             debit = gl.Credit == true || gl.Amount == null ? 0 : (decimal)gl.Amount,
+                             credit = gl.Credit == true && gl.Amount != null ? -(decimal)gl.Amount : 0
                          }).ToList();
                 return list;
                
@@ -167,7 +167,7 @@ namespace WindowsApplication_AP.Business_Layer
                     if (item.IdMainCheckRegister != null) ledger.idMainCheckRegister = (long)item.IdMainCheckRegister;
                     if(item.LedgerTypeEntries != null) 
                     {
-                        ledger.ledgerTypeEntries = (int)item.LedgerTypeEntries;
+                        ledger.ledgerTypeEntries = (short)item.LedgerTypeEntries;
                         // fromModule is set only when LedgerTypeEntries has a value; otherwise it
                         // keeps the Ledger default.
                         ledger.fromModule = GetModuleName(ledger.ledgerTypeEntries);
@@ -175,7 +175,7 @@ namespace WindowsApplication_AP.Business_Layer
                     if (item.PostID != null) ledger.postID = (int)item.PostID;
                     if (item.CreateDate != null) ledger.createDate = item.CreateDate;
                     if (item.ChangedDate != null) ledger.changedDate = item.ChangedDate;
-                    if (item.UserID != null) ledger.userID = (int)item.UserID;
+                    if (item.UserID != null) ledger.userID = (short)item.UserID;
 
                     result.Add(ledger);
                 }

@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
-using WindowsApplication_AP.Generic_Classes;
 using System.Windows.Forms;
 using System.Linq;
 using System.Data.Common;

@@ -23,6 +23,7 @@ namespace WindowsApplication_AP.Business_Layer
         public static string importAPLogPath;
         public static uint osVersion;
         public static string coaTemplatePath;
+        public static string messageBoxCaption = "Accounts Payable";
         #endregion
         #region "Class Initializer"
         static APGlobalVariables()
@@ -66,8 +67,8 @@ namespace WindowsApplication_AP.Business_Layer
 
             flipFlop = "CA0006";
 
-            // Built from programPath as it stands, so programPath must be set before this call or
-            // the folders become relative to the root.
+            // The folders are built from where AP is installed.
+            programPath = getProgramPath();
             reportPath = programPath + "\\ReportLayouts";
             coaTemplatePath = programPath + "\\COATemplates";
 

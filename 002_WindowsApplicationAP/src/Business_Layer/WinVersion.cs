@@ -37,7 +37,10 @@ namespace WindowsApplication_AP.Business_Layer
             info.BuildNum = 0;
             OSVERSIONINFOEXW osv = new OSVERSIONINFOEXW();
             osv.dwOSVersionInfoSize = (uint)Marshal.SizeOf(typeof(OSVERSIONINFOEXW));
-            int ret = RtlGetVersion(out osv);
+            int ret = -1;
+            // Where ntdll.dll does not exist (not Windows) the call fails the same way.
+            try { ret = RtlGetVersion(out osv); }
+            catch (System.DllNotFoundException) { }
             // Zero is the NT success status; any other value leaves info at zero.
             if (ret == 0)
             {

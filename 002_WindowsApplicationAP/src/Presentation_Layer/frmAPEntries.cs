@@ -777,7 +777,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             chkBoxRetainDisplay.TabIndex = 25;
             chkBoxRetainDisplay.UseVisualStyleBackColor = true;
             chkBoxRetainDisplay.Value = null;
-            chkBoxRetainDisplay.VisualStyleBaseStyle = VisualStyle.Office2007Blue;
+            chkBoxRetainDisplay.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
             // 
             // dateFrom
             // 
@@ -785,8 +785,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             dateFrom.BackColor = Color.White;
             dateFrom.BorderStyle = BorderStyle.FixedSingle;
             dateFrom.Calendar.Font = new Font(DefaultFont.FontFamily, 8F);
-            dateFrom.Calendar.VisualStyle = VisualStyle.System;
-            dateFrom.Calendar.VisualStyleBaseStyle = VisualStyle.Office2007Blue;
+            dateFrom.Calendar.VisualStyle = C1.Win.C1Input.VisualStyle.System;
+            dateFrom.Calendar.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
             dateFrom.DisplayFormat.EmptyAsNull = true;
             dateFrom.DisplayFormat.FormatType = FormatTypeEnum.ShortDate;
             dateFrom.DisplayFormat.Inherit = FormatInfoInheritFlags.CustomFormat | FormatInfoInheritFlags.NullText | FormatInfoInheritFlags.TrimStart | FormatInfoInheritFlags.TrimEnd;
@@ -802,7 +802,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             dateFrom.Tag = null;
             dateFrom.Value = new DateTime(2013, 12, 31, 15, 21, 7, 0);
             dateFrom.VisibleButtons = DropDownControlButtonFlags.DropDown;
-            dateFrom.VisualStyleBaseStyle = VisualStyle.Office2007Blue;
+            dateFrom.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
             dateFrom.DropDownClosed += new DropDownClosedEventHandler(dateFrom_DropDownClosed);
             dateFrom.KeyPress += new KeyPressEventHandler(dateFrom_KeyPress);
             // 
@@ -812,8 +812,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             dateTo.BackColor = Color.White;
             dateTo.BorderStyle = BorderStyle.FixedSingle;
             dateTo.Calendar.Font = new Font(DefaultFont.FontFamily, 8F);
-            dateTo.Calendar.VisualStyle = VisualStyle.Office2007Blue;
-            dateTo.Calendar.VisualStyleBaseStyle = VisualStyle.Office2007Blue;
+            dateTo.Calendar.VisualStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
+            dateTo.Calendar.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
             dateTo.DisplayFormat.EmptyAsNull = true;
             dateTo.DisplayFormat.FormatType = FormatTypeEnum.ShortDate;
             dateTo.DisplayFormat.Inherit = FormatInfoInheritFlags.CustomFormat | FormatInfoInheritFlags.NullText | FormatInfoInheritFlags.TrimStart | FormatInfoInheritFlags.TrimEnd;
@@ -830,7 +830,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             dateTo.Tag = null;
             dateTo.Value = new DateTime(2013, 12, 31, 15, 21, 7, 0);
             dateTo.VisibleButtons = DropDownControlButtonFlags.DropDown;
-            dateTo.VisualStyleBaseStyle = VisualStyle.Office2007Blue;
+            dateTo.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
             dateTo.DropDownClosed += new DropDownClosedEventHandler(dateTo_DropDownClosed);
             dateTo.KeyPress += new KeyPressEventHandler(dateTo_KeyPress);
             // 

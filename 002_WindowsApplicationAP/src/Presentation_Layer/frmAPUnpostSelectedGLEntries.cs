@@ -8,7 +8,6 @@ using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_AP.Business_Layer;
-using WindowsApplication_AP.Helpers;
 #pragma warning restore IDE1006 // Ignorar advertencias de nombres en mayúsculas
 
 namespace WindowsApplication_AP.Presentation_Layer
@@ -506,7 +505,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             this.grdSelectGLEntries.Size = new Size(775, 389);
             this.grdSelectGLEntries.StyleInfo = resources.GetString("grdSelectGLEntries.StyleInfo");
             this.grdSelectGLEntries.TabIndex = 60;
-            this.grdSelectGLEntries.VisualStyle = VisualStyle.Office2007Blue;
+            this.grdSelectGLEntries.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
             this.grdSelectGLEntries.Click += new EventHandler(this.grdSelectGLEntries_Click);
             // 
             // lblSelectEntries

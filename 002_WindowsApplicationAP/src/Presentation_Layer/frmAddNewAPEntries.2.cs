@@ -180,7 +180,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 							grd[rowIndex, COLS.acctName] = (FoundCoa.accountName).ToString();
 							grd[rowIndex, COLS.amount] = (vendorDetail.amount).ToString("#,#,#,##0.00");
 
-							FoundDept = depts.Find(delegate (MainDepartments lookDEPT) { return lookDEPT.departmentID == vendorDetail.departmentID; });
+							FoundDept = depts.Find(delegate (MainDepartments lookDEPT) { return lookDEPT.id == vendorDetail.departmentID; });
 							if (FoundDept != null)
 							{
 								grd[rowIndex, COLS.deptID] = (FoundDept.departmentID).ToString();

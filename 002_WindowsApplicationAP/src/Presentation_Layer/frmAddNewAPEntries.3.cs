@@ -6,15 +6,10 @@ using System;
 using System.Data;
 using System.Data.SqlServerCe;
 using System.Windows.Forms;
-using AME;
 using WELSANOR;
 using WindowsApplication_AP.Business_Layer;
-using WindowsApplication_AP.StringConstants;
-using WindowsApplication_AP.Base;
-using AME.SQLCEHelpers;
 using C1.Win.C1Input;
 using C1.Win.C1List;
-using AME.Transportation;
 using ErikEJ.SqlCe;
 #endregion
 namespace WindowsApplication_AP.Presentation_Layer
@@ -310,7 +305,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             {
                 MainVendor vendor = vendors.Find(delegate (MainVendor x)
                 {
-                    return x.vendorCode == cmbVendorCode.Text;
+                    return x.vendorID == cmbVendorCode.Text;
                 });
 
                 if (vendor != null)

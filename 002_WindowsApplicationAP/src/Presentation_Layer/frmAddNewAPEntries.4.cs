@@ -38,7 +38,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                         }
                         // The account must also exist in the loaded chart of accounts; a
                         // well-formed number that matches no entry is still rejected.
-                        ChartOfAccounts coa = coas.Find((cChartOfAccount) => cChartOfAccount.accountNumber == validStr);
+                        ChartOfAccounts coa = coas.Find((cChartOfAccount) => cChartOfAccount.accountNumber == float.Parse(validStr));
                         if (coa == null)
                         {
                             MessageBox.Show(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(157724));

@@ -7,7 +7,6 @@ using C1.Win.C1FlexGrid;
 using WindowsApplication_AP.Business_Layer;
 using C1.Win.C1List;
 using C1.Win.C1Ribbon;
-using WindowsApplication_AP.Objects;
 using C1.Win.C1Command;
 
 namespace WindowsApplication_AP.Presentation_Layer
@@ -22,13 +21,13 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             if (chkBoxRecurring.Checked)
             {
-                List<APLedger> aplrl = apc.PopulateAPLedgerByRecurringEntry(recurringState: true);
+                List<APLedger> aplrl = apc.PopulateAPLedgerByRecurringEntry(recurringEntry: true);
 
                 APLedger currentaplrl = GetAPDataFromForm();
                                                                                   
                 // The grid details are read with the form entry's id but play no part in the
                 // duplicate test.
-                List<APLedgerDetails> currentAPLedgerDetails = GetAPDataFromGrid(APLedgerId: currentaplrl.id);
+                List<APLedgerDetails> currentAPLedgerDetails = GetAPDataFromGrid(idAPLedger: currentaplrl.id);
 
                 // The form stores the chart-of-accounts id in debitAccountNumber, while saved
                 // ledger entries carry the account number, so the id is swapped for the number
@@ -44,7 +43,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
                 foreach (var apledgerEntry in aplrl)
                 {
-                    MainVendor currentvendor = vendors.Find(x => x.id == apledgerEntry.vendorId);
+                    MainVendor currentvendor = vendors.Find(x => x.id == apledgerEntry.idVendor);
                     if (currentvendor != null)
                     {
                         if (currentvendor.vendorName != string.Empty)

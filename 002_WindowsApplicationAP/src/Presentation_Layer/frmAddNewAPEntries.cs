@@ -8,9 +8,6 @@ using System.Windows.Forms;
 using C1.Win.C1List;
 using C1.Win.C1FlexGrid.Util;
 using WindowsApplication_AP.Business_Layer;
-using WindowsApplication_AP.Db_Layer;
-using WindowsApplication_AP.DTO_s;
-using WindowsApplication_AP.Common;
 namespace WindowsApplication_AP.Presentation_Layer
 {
     public partial class frmAddNewAPEntries : C1.Win.C1Ribbon.C1RibbonForm
@@ -139,7 +136,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             List<Journal> journalList = apc.populateJournal();
             // The code is trimmed but compared case-sensitively, so only "AP" matches. If no
             // journal matches, idJournal keeps its previous value, which starts at 0.
-            Journal j = journalList.Find(x => x.journalCode.Trim().Equals("AP"));
+            Journal j = journalList.Find(x => x.journalID.Trim().Equals("AP"));
             if (j != null)
                 idJournal = j.id;
         }
@@ -242,15 +239,15 @@ namespace WindowsApplication_AP.Presentation_Layer
             int row = 1;
             foreach (APLedgerDetails apLedgerDetail in apLedgerDetails)
             {
-                // coas must be filled before this runs. Each detail's idCOA is matched against
-                // idLP, not id, and the chart row's own id is what is stored in the grid.
-                coa = coas.Find(x => x.idLP == apLedgerDetail.idCOA);
+                // coas must be filled before this runs. The chart row's own id is what is stored
+                // in the grid.
+                coa = coas.Find(x => x.id == apLedgerDetail.idChartOfAccounts);
                 // Row 1 is the first data row and is expected to exist already. Each later detail
                 // adds one row, so n details fill rows 1 to n.
                 if (row > 1)
                     grd.Rows.Add();
-                grd[row, "Account_Number"] = coa.accountNumber.ToString();
-                grd[row, "Account_Name"] = coa.accountName;
+                grd[row, "Accounts"] = coa.accountNumber.ToString();
+                grd[row, "Description"] = coa.accountName;
 
                 grd[row, "Amount"] = apLedgerDetail.amount;
 
@@ -258,10 +255,10 @@ namespace WindowsApplication_AP.Presentation_Layer
                 // account line is still shown.
                 if (depts.Count != 0)
                 {
-                    d = depts.Find(x => x.idLP == apLedgerDetail.idDept);
+                    d = depts.Find(x => x.id == apLedgerDetail.idDept);
                     if (d != null)
                     {
-                        grd[row, "Department_Code"] = d.departmentID;
+                        grd[row, "Department"] = d.departmentID;
                         grd[row, "idDept"] = d.id;
                     }
 

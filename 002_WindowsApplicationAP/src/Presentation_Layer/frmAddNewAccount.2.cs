@@ -327,7 +327,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         // Where several groups cover the number, the one matching the current accountType is
         // preferred; otherwise the first covering group in list order is used. The result is null
         // if no group covers the number.
-        gAcct = foundAccts.Find(gc => gc.accountType.Equals(accountType));
+        gAcct = foundAccts.Find(gc => gc.type.Equals(accountType));
 
         if (gAcct != null) return gAcct;
       }
@@ -438,7 +438,7 @@ namespace WindowsApplication_AP.Presentation_Layer
       // account's own is not counted as a duplicate.
       if (idAccount != 0)
       {
-        ChartOfAccounts coaTemp = coas.Find(c => (c.idAccount == idAccount));
+        ChartOfAccounts coaTemp = coas.Find(c => (c.id == idAccount));
         if (coaTemp != null)
         {
           if (coaTemp.accountNumber == accountNumber)
@@ -451,7 +451,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         if (shType == CommonData.subHeaderType)
         {
-          gcoaTemp = gcoas.Find(gc => (gc.idAccount == idAccount));
+          gcoaTemp = gcoas.Find(gc => (gc.id == idAccount));
           if (gcoaTemp != null)
           {
             if (gcoaTemp.headerAccount == accountNumber)
@@ -462,7 +462,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         }
         else if (shType == CommonData.totalType)
         {
-          gcoaTemp = gcoas.Find(gc => (gc.idAccount == idAccount));
+          gcoaTemp = gcoas.Find(gc => (gc.id == idAccount));
           if (gcoaTemp != null)
           {
             if (gcoaTemp.totalAccount == accountNumber)
@@ -503,7 +503,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
       if (idAccount != 0)
       {
-        ChartOfAccounts coaTemp = coas.Find(c => (c.idAccount == idAccount));
+        ChartOfAccounts coaTemp = coas.Find(c => (c.id == idAccount));
 
         if (coaTemp != null)
         {
@@ -513,7 +513,7 @@ namespace WindowsApplication_AP.Presentation_Layer
           }
         }
 
-        GroupChartOfAccounts gcoaTemp = gcoas.Find(gc => (gc.idAccount == idAccount));
+        GroupChartOfAccounts gcoaTemp = gcoas.Find(gc => (gc.id == idAccount));
 
         if (gcoaTemp != null)
         {

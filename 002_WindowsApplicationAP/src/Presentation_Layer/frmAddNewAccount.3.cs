@@ -5,7 +5,6 @@ namespace WindowsApplication_AP.Presentation_Layer
   using System.Windows.Forms;
   using System.Linq;
   using WindowsApplication_AP.Business_Layer;
-  using WindowsApplication_APs;
   using C1.Win.C1FlexGrid;
   using System.Drawing;
   using System.Runtime.CompilerServices;
@@ -456,7 +455,7 @@ namespace WindowsApplication_AP.Presentation_Layer
       // other value is a department id. A name with no matching department also yields 0.
       if (cmbDeptMonthlyBudget.Text == string.Empty || cmbDeptMonthlyBudget.Text == STR.STR0856) return 0; //Record all
       if (cmbDeptMonthlyBudget.Text.Equals(STR.STR0857)) return -1; //Department agnostic
-      MainDepartments md = depts.Find(dept => dept.departmentName1.Equals(cmbDeptMonthlyBudget.Text));
+      MainDepartments md = depts.Find(dept => dept.departmentName.Equals(cmbDeptMonthlyBudget.Text));
       if (md != null) return md.id;
       return 0;
     }

@@ -164,7 +164,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             // keeping an account's own name is not reported as a duplicate.
             if (idAccount != 0)
             {
-                ChartOfAccounts ca2 = coas.Find(c => c.accountId.Equals(idAccount));
+                ChartOfAccounts ca2 = coas.Find(c => c.id.Equals(idAccount));
                 if (ca2 != null)
                 {
                     if (ca2.accountName.ToLower() == txtAccountName.Text.ToLower())
@@ -172,7 +172,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                         ca = null;
                     }
                 }
-                GroupChartOfAccounts gca2 = gcoas.Find(gc => gc.headerId.Equals(idAccount));
+                GroupChartOfAccounts gca2 = gcoas.Find(gc => gc.id.Equals(idAccount));
                 if (gca2 != null)
                 {
                     if (gca2.headerName.ToLower() == txtAccountName.Text.ToLower())
@@ -201,7 +201,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             // are compared as floats, so "100" and "100.0" match.
             if (idAccount != 0)
             {
-                ChartOfAccounts ca2 = coas.Find(c => c.accountId.Equals(idAccount));
+                ChartOfAccounts ca2 = coas.Find(c => c.id.Equals(idAccount));
                 if (ca2 != null)
                 {
                     if (ca2.accountNumber == accountNumber)
@@ -209,7 +209,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                         ca = null;
                     }
                 }
-                GroupChartOfAccounts gca2 = gcoas.Find(gc => gc.headerId.Equals(idAccount));
+                GroupChartOfAccounts gca2 = gcoas.Find(gc => gc.id.Equals(idAccount));
                 if (gca2 != null)
                 {
                     if (gca2.headerAccount == accountNumber)
@@ -287,8 +287,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             // Only accounts in the same group as the typed number and numbered below it are
             // offered, because an account can only consolidate through an earlier account of its
             // own group.
-            accountsToConsolidate = coas.FindAll(coa => coa.accountIDHeader != null && coa.accountNumber < accountNumber && coa.accountIDHeader.headerId == gcoa.headerId)
-                .Where(x => x.accountType != "header" || x.accountType != "subheader" || x.accountType != "net income" || x.accountType != "final" || x.cashFlowType == null || x.accountType != "subheader cashflow account").ToList();
+            accountsToConsolidate = coas.FindAll(coa => coa.accountNumber < accountNumber && coa.idGroup == gcoa.id)
+                .ToList();
             List<string> list = new List<string>();
             cmbConsolThru.ColumnHeaders = false;
             foreach (ChartOfAccounts ca in accountsToConsolidate)
@@ -448,7 +448,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                     depId = 0;
                 else if (cmbDeptMonthlyBudget.Text == "-None-")
                     depId = -1;
-                else depId = depts.Find(dep => dep.depId == (int)cmbDeptMonthlyBudget.SelectedValue).id;
+                else depId = depts.Find(dep => dep.departmentID == (string)cmbDeptMonthlyBudget.SelectedValue).id;
             }
             initGrdMonthsMonthlyBudget();
             // A new account has no stored budget, so only the empty month grid is shown.
@@ -458,7 +458,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             {
                 // Row 0 holds the yearly total and rows 1 to 12 hold the fiscal months. The
                 // budgetId column keeps the row id for a later update.
-                BudgetTable bt = bts.Find(b => b.departmentId == null);
+                BudgetTable bt = bts.Find(b => b.idDept == 0);
                 {
                     if (bt != null)
                     {
@@ -468,7 +468,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 }
                 for (int month = 1; month <= 12; month++)
                 {
-                    BudgetTable b = bts.Find(budget => budget.fiscalMonth == month && budget.departmentId == null);
+                    BudgetTable b = bts.Find(budget => budget.month == month && budget.idDept == 0);
                     if (b != null)
                     {
                         grdBalancesMonthlyBudget[month, "Total"] = b.monthlyAmount;
@@ -480,13 +480,13 @@ namespace WindowsApplication_AP.Presentation_Layer
             {
                 // With departments present, only rows with no department are summed. For example,
                 // yearly amounts of 1200 and 600 show 1800 in row 0. Months with no rows show 0.
-                decimal total = bts.FindAll(b => b.departmentId == null).Sum(bt => bt.yearlyAmount);
+                decimal total = bts.FindAll(b => b.idDept == 0).Sum(bt => bt.yearlyAmount);
                 List<decimal> list = new List<decimal>();
                 grdBalancesMonthlyBudget[0, "Total"] = total;
                 for (int month = 1; month <= 12; month++)
                 {
                     grdBalancesMonthlyBudget[month, "Total"] =
-                        bts.FindAll(b => b.fiscalMonth == month && b.departmentId == null).Sum(bt => bt.monthlyAmount);
+                        bts.FindAll(b => b.month == month && b.idDept == 0).Sum(bt => bt.monthlyAmount);
                 }
             }
         }

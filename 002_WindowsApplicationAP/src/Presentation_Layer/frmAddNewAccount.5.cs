@@ -32,7 +32,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 else if(cmbDeptEndOfMonth.Text == "Common Expenses")
                     idDept = -1;
                 else
-                    idDept = depts.Find(dept => dept.department == cmbDeptEndOfMonth.Text).id;
+                    idDept = depts.Find(dept => dept.departmentName == cmbDeptEndOfMonth.Text).id;
             }
             // The grid is reset before the account check, so rows from an earlier account never
             // stay on screen when idAccount is 0.
@@ -63,9 +63,9 @@ namespace WindowsApplication_AP.Presentation_Layer
                 // -1 keeps only entries with a null department, and a positive id keeps only that
                 // department. 0 keeps every entry.
                 if (idDept == -1)
-                    balanceEntries = balanceEntries.FindAll(entry => entry.department == null);
+                    balanceEntries = balanceEntries.FindAll(entry => entry.idDept == 0);
                 else if (idDept > 0)
-                    balanceEntries = balanceEntries.FindAll(entry => entry.department == idDept);
+                    balanceEntries = balanceEntries.FindAll(entry => entry.idDept == idDept);
             }
             else
             {
@@ -78,9 +78,9 @@ namespace WindowsApplication_AP.Presentation_Layer
                     lblFiscal.Visible = true;
                 }
                 if (idDept == -1)
-                    balanceEntries = balanceEntries.FindAll(entry => entry.department == null);
+                    balanceEntries = balanceEntries.FindAll(entry => entry.idDept == 0);
                 else if (idDept > 0)
-                    balanceEntries = balanceEntries.FindAll( entry => entry.department == idDept);
+                    balanceEntries = balanceEntries.FindAll( entry => entry.idDept == idDept);
                 
             }
             endingBalance = firstBalance;
@@ -126,7 +126,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             List<decimal> balancesByMonth = new List<decimal>();
             foreach (int month in months)
             {
-                decimal balance = balanceEntries.FindAll( entry => entry.t.balanceMonth == month).Sum(entry => entry.t.balance);
+                decimal balance = balanceEntries.FindAll( entry => entry.entryDate.Value.Month == month).Sum(entry => entry.debitAmount - entry.creditAmount);
                 balancesByMonth.Add(balance);
             }
             return balancesByMonth;

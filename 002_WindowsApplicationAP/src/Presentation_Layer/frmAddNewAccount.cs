@@ -98,7 +98,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             // If any group has the header category "ASSETS", the consolidate-through combo is
             // disabled for every account, not just for asset accounts.
-            GroupChartOfAccounts gcoa = gcoas.Find(a => a.headerCategory == "ASSETS");
+            GroupChartOfAccounts gcoa = gcoas.Find(a => a.type == "ASSETS");
             if (gcoa != null) {
                 cmbConsolThru.Enabled = false;
             }
@@ -261,7 +261,7 @@ year END Month.", "Year End Month Required", MessageBoxButtons.OK, MessageBoxIco
             {
                 // Headers and subheaders are matched by symbol, not by headerAccount. If nothing
                 // matches, gcoa is null and the lines below throw.
-                GroupChartOfAccounts gcoa = gcoas.Find(a => a.symbol == idAccount);
+                GroupChartOfAccounts gcoa = gcoas.Find(a => a.id == idAccount);
                 if (accountType.Equals("Updating_Header"))
                 {
                     // Header numbers are zero-padded to 8 digits, so 1234 is shown as 00001234.
@@ -320,7 +320,7 @@ year END Month.", "Year End Month Required", MessageBoxButtons.OK, MessageBoxIco
             }
             else if (accountType.Equals("Updating_Header") || accountType.Equals("Adding_Header"))
             {
-                GroupChartOfAccounts gcoa = gcoas.Find(a => a.symbol == idAccount);
+                GroupChartOfAccounts gcoa = gcoas.Find(a => a.id == idAccount);
                 txtAccountID.Text = gcoa.headerAccount.ToString("00000000");
                 txtAccountName.Text = gcoa.headerName;
                 if (accountType.Equals("Updating_Header")) cmbType.Text = "Not applicable";

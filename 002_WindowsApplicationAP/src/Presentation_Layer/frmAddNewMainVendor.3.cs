@@ -13,7 +13,6 @@ using System.Data.Sql;
 using ErikEJ;
 using C1.C1Pdf;
 using C1.Win.C1Command;
-using WindowsApplication_AP.Data_Layer;
 
 namespace WindowsApplication_AP.Presentation_Layer
 {
@@ -137,7 +136,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             InitCmbDept();
             dept = depts.Find(delegate(MainDepartments c)
             {
-                return c.department == department;
+                return c.departmentID == department;
             });
 
             if (dept != null)

@@ -271,7 +271,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                             return true;
 
                         }
-                        ChartOfAccounts acct = coas.Find(acc => acc.accountNumber == validStr);
+                        ChartOfAccounts acct = coas.Find(acc => acc.accountNumber == float.Parse(validStr));
                         if (acct == null)
                         {
                             System.Windows.Forms.MessageBox.Show("One of the Account entered isn't in the system." + "\n\t" + "Please correct this entry and re-save.",

@@ -828,7 +828,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             this.grdRangeAccounts.Size = new Size(292, 262);
             this.grdRangeAccounts.StyleInfo = resources.GetString("grdRangeAccounts.StyleInfo");
             this.grdRangeAccounts.TabIndex = 13;
-            this.grdRangeAccounts.VisualStyle = VisualStyle.Office2007Blue;
+            this.grdRangeAccounts.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
             this.grdRangeAccounts.AfterEdit += new RowColEventHandler(this.grdRangeAccounts_AfterEdit);
             // 
             // btnClose

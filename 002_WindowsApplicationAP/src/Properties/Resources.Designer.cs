@@ -151,5 +151,50 @@ namespace WindowsApplication_AP.Properties
                 return (Bitmap)@object;
             }
         }
+
+        internal static string AllDepartmentsConsolidated
+        {
+            [MethodImpl(MethodImplOptions.NoInlining)]
+            get
+            {
+                return Resources.ResourceManager.GetString("AllDepartmentsConsolidated", Resources.resourceCulture);
+            }
+        }
+
+        internal static string AllDepartmentsNotConsolidated
+        {
+            [MethodImpl(MethodImplOptions.NoInlining)]
+            get
+            {
+                return Resources.ResourceManager.GetString("AllDepartmentsNotConsolidated", Resources.resourceCulture);
+            }
+        }
+
+        internal static string DateCannotBeEmpty
+        {
+            [MethodImpl(MethodImplOptions.NoInlining)]
+            get
+            {
+                return Resources.ResourceManager.GetString("DateCannotBeEmpty", Resources.resourceCulture);
+            }
+        }
+
+        internal static string ErrorOnForm
+        {
+            [MethodImpl(MethodImplOptions.NoInlining)]
+            get
+            {
+                return Resources.ResourceManager.GetString("ErrorOnForm", Resources.resourceCulture);
+            }
+        }
+
+        internal static string ThisDepartmentNumberInvalid
+        {
+            [MethodImpl(MethodImplOptions.NoInlining)]
+            get
+            {
+                return Resources.ResourceManager.GetString("ThisDepartmentNumberInvalid", Resources.resourceCulture);
+            }
+        }
     }
 }
