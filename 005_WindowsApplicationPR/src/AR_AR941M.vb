@@ -27,20 +27,20 @@ Friend Class AR_AR941M
 
         TextBox1.Text = g_Year
         RetrieveCompanyInfomation(iInfo)
-        TextBox2.Text = iInfo(CompanyInfomation.Federal_Employer_ID_Number) & "MA"
-        TextBox6.Text = iInfo(CompanyInfomation.Name)
-        TextBox7.Text = iInfo(CompanyInfomation.Street_Number)
-        If iInfo(CompanyInfomation.Street2).ToString.Length > 0 Then
-            TextBox8.Text = iInfo(CompanyInfomation.Street2)
+        TextBox2.Text = iInfo(eNumCompanyInfoColumns.eFederalID) & "MA"
+        TextBox6.Text = iInfo(eNumCompanyInfoColumns.eBusinessName)
+        TextBox7.Text = iInfo(eNumCompanyInfoColumns.eAddress1)
+        If iInfo(eNumCompanyInfoColumns.eAddress2).ToString.Length > 0 Then
+            TextBox8.Text = iInfo(eNumCompanyInfoColumns.eAddress2)
         Else
-            TextBox8.Text = iInfo(CompanyInfomation.Street1)
+            TextBox8.Text = iInfo(eNumCompanyInfoColumns.eAddress1)
         End If
-        TextBox9.Text = iInfo(CompanyInfomation.City) & ", " & _
-                        iInfo(CompanyInfomation.StateAbrev) & "  " & _
-                        iInfo(CompanyInfomation.Zip)
+        TextBox9.Text = iInfo(eNumCompanyInfoColumns.eCity) & ", " & _
+                        iInfo(eNumCompanyInfoColumns.eState) & "  " & _
+                        iInfo(eNumCompanyInfoColumns.eZip)
 
         TextBox12.Text = Now.ToShortDateString
-        TextBox13.Text = iInfo(CompanyInfomation.Contact_Person)
+        TextBox13.Text = iInfo(eNumCompanyInfoColumns.eContactPerson)
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged

@@ -3,6 +3,6 @@ Option Explicit On
 ''' <summary>
 ''' Declares no members, so instances carry no state or behavior.
 ''' </summary>
-Public Class Class_Mail
+Partial Public Class Class_Mail
 
 End Class

@@ -77,8 +77,8 @@ Friend Class ID_TAX026
         C1FlexGrid1.Rows.Count = 0
 
         '-------
-        Dim MyDatabaseContext As WindowsApplication_PR.MyDatabaseContext
-        MyDatabaseContext = New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim MyDatabaseContext As MyDatabaseContext
+        MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
         ' The queries only read, so change tracking is off. SubmitChanges on this context would
         ' throw.
         MyDatabaseContext.ObjectTrackingEnabled = False

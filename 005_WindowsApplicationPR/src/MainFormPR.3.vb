@@ -194,7 +194,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim activitiespersonnel As New PR_ActivitiesForm
         ' m_MyForm and the title are set before ShowDialog, so both are in place when the dialog
         ' opens.
-        activitiespersonnel.m_MyForm = DORVOLIO_Form._PR_Employee
+        activitiespersonnel.m_MyForm = AME_Form._PR_Employee
         activitiespersonnel.Text = "Employee"
         If activitiespersonnel.ShowDialog() = DialogResult.OK Then
 

@@ -136,8 +136,8 @@ Module Module_1099
             ' This holds the box amount as two-decimal text, so 5000 gives 5,000.00, and it is
             ' saved in Field2.
             ls_CompanyName = FormatNumber(dblBoxValue, 2)
-            Dim _newRecord As WindowsApplication_PR.MyDatabaseContext = New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
-            Dim _PR_EmployeeInfo As WindowsApplication_PR.PR_EmployeeInfo
+            Dim _newRecord As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
+            Dim _PR_EmployeeInfo As PR_EmployeeInfo
 
             Dim lnq = From Info In _newRecord.PR_EmployeeInfo
                       Where Info.EmpID.Equals(VendorID)
@@ -146,7 +146,7 @@ Module Module_1099
             ' The lookup matches on EmpID, but the record's Id is what gets stored as VendorID.
             _PR_EmployeeInfo = lnq.First
             If Not IsNothing(_PR_EmployeeInfo) Then
-                Dim _New1099 As New WindowsApplication_PR.Main_1099
+                Dim _New1099 As New Main_1099
                 With _New1099
                     .VendorID = _PR_EmployeeInfo.Id
                     .Year = g_Year
@@ -182,8 +182,8 @@ Module Module_1099
     'When Delete the year, we will need to delete 1099 belong to the Delete year as well
     Friend Sub Delete1099Info(ByVal strYear As String)
         Try
-            Dim _newRecord As WindowsApplication_PR.MyDatabaseContext = New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
-            Dim _1099Info As IQueryable(Of WindowsApplication_PR.Main_1099)
+            Dim _newRecord As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
+            Dim _1099Info As IQueryable(Of Main_1099)
 
             ' Only records with Payroll true for that year are removed, so the others of the same
             ' year stay.

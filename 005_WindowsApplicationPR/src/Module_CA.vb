@@ -9,7 +9,7 @@ Module Module_CA
 
     Friend Sub UpdateStateCodeCA()
         Try
-            Using objDataContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using objDataContext As New MyDatabaseContext(g_strConnectionString)
             End Using
 
         Catch ex As Exception
@@ -87,7 +87,7 @@ Module Module_CA
     ''' </returns>
     ''' <remarks></remarks>
     Friend Function GetTotalWithheldAmountForDE9(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal DeductionId As PR_DeductionDefault) As Decimal
-        Dim objPayrollDB As WindowsApplication_PR.MyDatabaseContext
+        Dim objPayrollDB As MyDatabaseContext
 
         Try
             Dim withHeldAmount = Decimal.Zero
@@ -95,7 +95,7 @@ Module Module_CA
 
             ' Deductions count only when their PostID matches a check register row of check type 2
             ' whose date falls inside the range, with both ends included.
-            objPayrollDB = New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+            objPayrollDB = New MyDatabaseContext(Utility.g_strConnectionString)
             ' The rows are only read, so change tracking is switched off.
             objPayrollDB.ObjectTrackingEnabled = False
 

@@ -22,7 +22,7 @@ Partial Module Module_Calculation
                             taxType As PR_Subject,
                            Optional strState As String = "",
                            Optional lngState_PFL_ID As Long = 0) As Decimal
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         ' Turn off object tracking for faster query performance!
         db.ObjectTrackingEnabled = False
         Dim result As Decimal = 0

@@ -10,7 +10,7 @@ Partial Module Module_Calculation
     Friend Function GetTaxesDepositPaid(intYear As Integer, datFirstDay As Date, datLastDay As Date, taxType As PR_Subject, Optional strState As String = "", Optional lngState_PFL_ID As Long = 0) As Decimal
         Dim decDepositPaid As Decimal = 0
 
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         ' Declared as Object, so recitem members are late-bound. Renaming a projected field fails
         ' only at run time, not at compile time.
         Dim cls As Object = Nothing

@@ -104,7 +104,7 @@ Partial Module Module_Calculation
     Friend Function GetTotalGrossWagesForEmployee(strEmployeeID As String, datFirstDay As DateTime, datLastDay As DateTime) As Decimal
         Dim objTotal As Object
         Dim decTotal As Decimal
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+        Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
         ' This query only reads, so change tracking is not needed.
         db.ObjectTrackingEnabled = False
         objTotal = Nothing

@@ -76,7 +76,7 @@ Partial Module Module_Calculation
                         End If
                     Else
                         ' A missing hire date in hire-date mode shows a message and stops.
-                        AMEMessageBoxShow(MSG._15_, "Date Hired")
+                        AMEMessageBoxShow(15, "Date Hired")
                         Exit Sub
                     End If
                 Else

@@ -14,6 +14,19 @@ Partial Module Module_Calculation
         Max_Aux401K = 7 '/*add 18072023: IRC408(p)*/
         Max_AuxSimpleIRA = 8 '/*add 18072023: IRC408(p)*/
         None_Limit = 9 '/* 19042024: No Limit */
+        FUTA = Max_FUTA
+        SUI = Max_SUI
+        WC = 10
+        IncomeEmployeeOrEmployerLimit = 11
+        SIT = 12
+        StandardDeduction = 13
+        AdditionalStandardDeduction = 14
+        HeadOfHouseHoldAdditionalStandardDeduction = 15
+        FILINGSTATUS_MARRIED_WITHHOLD = 16
+        FILINGSTATUS_SINGLE_WITHHOLD = 17
+        FILINGSTATUS_MARRIED_PERCENT = 18
+        FILINGSTATUS_SINGLE_PERCENT = 19
+        PERSONALCREDIT = 20
     End Enum
 
     Friend Enum enumEmployeeSelect
@@ -26,6 +39,13 @@ Partial Module Module_Calculation
         Only_One = 6
         Except_1099_And_CorpOff = 7
         Only_CorpOff_Except_1099 = 8
+        EmployeeID = 9
+        Department = 10
+        Location = 11
+        Contract = 12
+        Job = 13
+        ClassificationLevel = 14
+        EmployeeStatusType = 15
     End Enum
 
     Friend Enum enumEmpType

@@ -66,11 +66,11 @@ Partial Module Module_Calculation
         Dim strSQL As String = String.Empty
 
         'Use filter to reduce processing time
-        Dim datPayCodes As DataTable = QueryDatabaseForTable(strRunTimeTable:="tblPreTaxPayItems",
+        Dim datPayCodes As DataTable = QueryDatabaseForTable(tableName:="tblPreTaxPayItems",
                                                              strFilter:="ID ASC")
 
         'Use filter to reduce processing time
-        Dim datDeductionCodes As DataTable = QueryDatabaseForTable(strRunTimeTable:="tblPreTaxDeductions",
+        Dim datDeductionCodes As DataTable = QueryDatabaseForTable(tableName:="tblPreTaxDeductions",
                                                                    strFilter:="ID ASC")
         strSQL = "SELECT * From Table_TaxesSubjectToAndLimit"
 
@@ -203,11 +203,11 @@ Partial Module Module_Calculation
             strWorkOn = "SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToShortDateString() & "' AND '" & datLastDay & "' ORDER BY PayDate DESC"
         End If
 
-        datPayrollPeriodDetail = QueryDatabaseForTable(strRunTimeTable:="PayrollPeriods", strFilter:=strWorkOn)
+        datPayrollPeriodDetail = QueryDatabaseForTable(tableName:="PayrollPeriods", queryCommand:=strWorkOn)
 
         strWorkOn = "SELECT PayrollPeriodsDetail.* FROM PayrollPeriodsDetail WHERE PayrollPeriodsDetail.PayRollPeriodID IN (SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToShortDateString() & "' AND '" & datLastDay & "')"
 
-        datEmployeeDetail = QueryDatabaseForTable(strRunTimeTable:="PayrollPeriodsDetail", strFilter:=strWorkOn)
+        datEmployeeDetail = QueryDatabaseForTable(tableName:="PayrollPeriodsDetail", queryCommand:=strWorkOn)
 
         strWorkOn = "SELECT * FROM PayrollPeriods"
 
@@ -236,7 +236,7 @@ Partial Module Module_Calculation
                 strSQL = ""
         End Select
 
-        datPayrollPeriod = QueryDatabaseForTable(strRunTimeTable:="PayrollPeriods", strFilter:=strWorkOn & strSQL)
+        datPayrollPeriod = QueryDatabaseForTable(tableName:="PayrollPeriods", queryCommand:=strWorkOn & strSQL)
 
         strSQL = "SELECT tblChecks.*, PayrollPeriods.* FROM tblChecks INNER JOIN PayrollPeriods ON tblChecks.PayrollPeriodID=PayrollPeriods.ID WHERE PayrollPeriods.PayDate BETWEEN '" & datFirstDay.ToShortDateString() & "' AND '" & datLastDay & "'"
 

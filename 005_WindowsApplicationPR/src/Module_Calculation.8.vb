@@ -8,7 +8,7 @@ Partial Module Module_Calculation
         Dim dtEnd As Date = Date.Parse("12/31/" & strYear)
         Dim decData As Decimal = 0
 
-        Dim cont As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim cont As New MyDatabaseContext(g_strConnectionString)
         ' The context is only read here, so change tracking is turned off.
         cont.ObjectTrackingEnabled = False
 

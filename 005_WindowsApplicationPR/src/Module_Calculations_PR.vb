@@ -20,7 +20,7 @@ Partial Module Module_Calculation
         datStartDateForCalculation = Date.Parse("01/02/" & datAsOfDate.Year)
         'END - Get Start date for calculation
 
-        Dim dctx As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim dctx As New MyDatabaseContext(g_strConnectionString)
         ' The context is only read from. With tracking off, LINQ to SQL records no changes on the
         ' returned entity.
         dctx.ObjectTrackingEnabled = False

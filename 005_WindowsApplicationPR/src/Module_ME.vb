@@ -29,7 +29,7 @@ Module Module_ME
         Dim withheld As Decimal = 0
 
         Try
-            Dim myContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim myContext As New MyDatabaseContext(g_strConnectionString)
             ' This query only reads, so change tracking is turned off.
             myContext.ObjectTrackingEnabled = False
             Dim withheld2 = (From Cr In myContext.Main_CheckRegister

@@ -26,7 +26,7 @@ Partial Module Module_Main
                                   Optional ByVal blnShowDirectDepositChecks As Boolean = False,
                                   Optional ByVal lngDeratment As Long = 1)
 
-        Dim objDB_Context As New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+        Dim objDB_Context As New MyDatabaseContext(Utility.g_strConnectionString)
         ' The context is only read through, so change tracking is off. LINQ to SQL allows this
         ' setting only before any query runs on the context, so it must stay ahead of the
         ' Select Case. Rows loaded this way cannot be saved back through objDB_Context.

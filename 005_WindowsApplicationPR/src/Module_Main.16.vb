@@ -13,9 +13,9 @@ Partial Module Module_Main
     ''' returns 0.
     ''' </summary>
     Friend Function GetNumberOfEmployeesForPayPeriod(datFirstDay As Date, datLastDay As Date, intEmpType As Integer) As Integer
-        Dim db As WindowsApplication_PR.MyDatabaseContext
+        Dim db As MyDatabaseContext
         Dim intCount As Integer = 0
-        db = New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+        db = New MyDatabaseContext(Utility.g_strConnectionString)
         db.ObjectTrackingEnabled = False
         Dim qryEmployees As IQueryable(Of Long)
         Try

@@ -15,7 +15,7 @@ Partial Module Module_Main
 
     Friend Sub GetTaxDepositMemoInformation(ByRef cmbBox As Object)
         Dim intCntr As Integer = 0
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
 
         ' Tracking must be turned off before the first query runs on this context; the rows are
         ' only read.
@@ -69,7 +69,7 @@ Partial Module Module_Main
         'WEEK 21 WC RATE This is the SUPERVISOR RATING
 
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim que As Object
 
             ' Resetting all rates ignores both the old rate and the employee ID.

@@ -1,18 +1,46 @@
 Imports System.Data.SqlServerCe
 Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_Main
-    Friend listPR_Adjust As Object
-    Friend listOutputFormat As Object
-    Friend listQuarter As Object
-    Friend listEntryMethod As Object
-    Friend listSelectPrintFormat As Object
-    Friend listDepositor As Object
-    Friend listCompanyTypeFile As Object
-    Friend listCompanyEFTPSType As Object
-    Friend listCustomReportDescription As Object
-    Friend listATFHandlingMethod As Object
-    Friend listStateWithLocalTax As Object
-    Friend listState As Object
+    ' The forms whose print position can be adjusted, by the names their printing reads.
+    Friend listPR_Adjust As Object = New List(Of String)({"W2", "W-2", "25_W2", "Print_Form_W2_Blank", "W2c", "PR_W3c_23", "1096", "1096_2023"})
+    Friend listOutputFormat As Object = New List(Of String)({"Detail", "Summary"})
+    Friend listQuarter As Object = New List(Of String)({"1", "2", "3", "4"})
+    ' Entry methods in the order of PR_TypeEntries (Main_CheckRegister.PrEntryMethod).
+    Friend listEntryMethod As Object = New List(Of String)({"Back Out Check", "Gross to Net", "After the Fact", "Net to Gross", "Edit Check"})
+    Friend listSelectPrintFormat As Object = New List(Of String)({"Check on Top", "Check in Middle", "Check on Bottom"})
+    ' Deposit schedules of line 16 of Forms 941 and 943.
+    Friend listDepositor As Object = New List(Of String)({"Less than $2,500", "Monthly Schedule Depositor", "Semiweekly Schedule Depositor"})
+    Friend listCompanyTypeFile As Object = New List(Of String)({"941", "943", "944"})
+    Friend listCompanyEFTPSType As Object = New List(Of String)({"940", "941", "943", "944", "945"})
+    Friend listCustomReportDescription As Object = New List(Of String)({"Employee", "Gross Wages", "Deductions", "Net Pay"})
+    Friend listATFHandlingMethod As Object = New List(Of String)({"Print Check", "Do Not Print Check"})
+    ' States whose localities levy a payroll tax (local rates, local reports).
+    Friend listStateWithLocalTax As Object = New StateLocalTaxList({"Alabama", "California", "Colorado", "Delaware", "Indiana", "Iowa", "Kansas", "Kentucky", "Maryland", "Michigan", "Missouri", "New Jersey", "New York", "Ohio", "Oregon", "Pennsylvania", "West Virginia"})
+    ' The 53 states and territories of Form 940 Schedule A, in its order; the 940 screens keep
+    ' their state boxes at the same positions.
+    Friend listState As Object = New List(Of String)({"AK", "AL", "AR", "AZ", "CA", "CO", "CT", "DC", "DE", "FL", "GA", "HI", "IA", "ID", "IL", "IN", "KS", "KY", "LA", "MA", "MD", "ME", "MI", "MN", "MO", "MS", "MT", "NC", "ND", "NE", "NH", "NJ", "NM", "NV", "NY", "OH", "OK", "OR", "PA", "RI", "SC", "SD", "TN", "TX", "UT", "VA", "VT", "WA", "WI", "WV", "WY", "PR", "VI"})
+
+    ''' <summary>The names of the states with local tax, asked by the forms under several names.</summary>
+    Friend Class StateLocalTaxList
+        Inherits List(Of String)
+        Friend Sub New(ByVal states As IEnumerable(Of String))
+            MyBase.New(states)
+        End Sub
+        Friend Function IsStateWithLocalTax(ByVal strState As String) As Boolean
+            Return Contains(strState)
+        End Function
+        Friend Function StateName(ByVal strState As String) As Boolean
+            Return Contains(strState)
+        End Function
+        Friend Overloads Function Exists(ByVal strState As String) As Boolean
+            Return Contains(strState)
+        End Function
+        Default Friend Overloads ReadOnly Property Item(ByVal strState As String) As Boolean
+            Get
+                Return Contains(strState)
+            End Get
+        End Property
+    End Class
 
     ''' <summary>
     ''' A 10-character value such as "12345-6789" is kept whole. Anything else is cut to its first 5

@@ -15,7 +15,7 @@ Partial Module Module_Main
         'To verify any discrepancies in PayModified or WCRate on pay entries
 
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             Dim qFound
             ' An empty employee ID means every employee. Both branches keep only CheckType 2
@@ -60,7 +60,7 @@ Partial Module Module_Main
         cmbBox.Items.Clear()
 
         ' New database connection
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         ' Make query faster: Don't enable this below on ctxWindowsForm_PR because it screws up the grid edits for bindings
         db.ObjectTrackingEnabled = False
 
@@ -80,7 +80,7 @@ Partial Module Module_Main
         cmbBox.Items.Clear()
 
         ' New database connection
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         ' Make query faster: Don't enable this below on ctxWindowsForm_PR because it screws up the grid edits for bindings
         db.ObjectTrackingEnabled = False
 

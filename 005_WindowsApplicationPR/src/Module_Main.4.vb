@@ -95,7 +95,7 @@ Partial Module Module_Main
                 DBx.SubmitChanges()
             End If
         Catch ex As Exception
-            AMEMessageBoxShow(eMessageLevel.Exclamation3, ex.Message)
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 

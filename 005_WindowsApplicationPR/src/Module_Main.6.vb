@@ -33,7 +33,7 @@ Partial Module Module_Main
         Catch ex As Exception
             ' Any exception, including First finding no check with this id, ends here as a
             ' warning; the caller is not told it failed.
-            DORVOLIOMessageBoxShow(MessageBoxType.Warning, ex.Message)
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
     'Get Employee List from database

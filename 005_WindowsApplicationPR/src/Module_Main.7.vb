@@ -13,7 +13,7 @@ Partial Module Module_Main
 #Region "Builder"
     Friend Function GetEmployeeID(ByVal strEmployeeCode As String) As Long
         Dim Result As Long = 0
-        Dim rec As WindowsApplication_PR.PR_EmployeeInfo
+        Dim rec As PR_EmployeeInfo
         Try
             Dim myDB As New MyDatabaseContext(g_strConnectionString)
             ' Tracking is off because these lookups only read and never submit changes.
@@ -35,7 +35,7 @@ Partial Module Module_Main
 
     Friend Function GetDepartmentID(ByVal strID As String) As String
         Dim Result As String = 0
-        Dim rec As WindowsApplication_PR.Main_Departments
+        Dim rec As Main_Departments
         Try
             Dim myDB As New MyDatabaseContext(g_strConnectionString)
             myDB.ObjectTrackingEnabled = False
@@ -101,7 +101,7 @@ Partial Module Module_Main
 
     Friend Function GetPayTypeID(ByVal strDescription As String) As Long
         Dim Result As Long = 0
-        Dim rec As WindowsApplication_PR.PR_Descriptions
+        Dim rec As PR_Descriptions
         Try
             Dim myDB As New MyDatabaseContext(g_strConnectionString)
             myDB.ObjectTrackingEnabled = False
@@ -121,7 +121,7 @@ Partial Module Module_Main
 
     Friend Function GetLocalID(ByVal strDescription As String) As Long
         Dim Result As Long = 0
-        Dim rec As WindowsApplication_PR.PR_LocalityCode
+        Dim rec As PR_LocalityCode
         Try
             Dim myDB As New MyDatabaseContext(g_strConnectionString)
             myDB.ObjectTrackingEnabled = False

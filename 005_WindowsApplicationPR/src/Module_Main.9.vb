@@ -13,7 +13,8 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Main
 
-    Friend listSortOrder As Object, listSortOrderCheckRegister As Object, listAmountType As Object, listFederalAdditionalAmountType As Object, listStateAdditionalAmountType As Object, listPreTaxTypeCalculation As Object, listMiscDedTypeCalculation, listEmploeeClass As Object, listEmploeeType As Object, listEmploeeMaritalStatus As Object, listPayMethod As Object, listPayPeriod, listPayWeeks As Object, listPayPeriodInYear As Object, listPreTaxType As Object, listPreTaxHandlingMethod As Object, listBox12_W2 As Object
+    Friend listSortOrder As Object = New List(Of String)({"Employee Number", "Employee Name"})
+    Friend listSortOrderCheckRegister As Object, listAmountType As Object, listFederalAdditionalAmountType As Object, listStateAdditionalAmountType As Object, listPreTaxTypeCalculation As Object, listMiscDedTypeCalculation, listEmploeeClass As Object, listEmploeeType As Object, listEmploeeMaritalStatus As Object, listPayMethod As Object, listPayPeriod, listPayWeeks As Object, listPayPeriodInYear As Object, listPreTaxType As Object, listPreTaxHandlingMethod As Object, listBox12_W2 As Object
 
 #Region "Private list items"
 

@@ -10,7 +10,7 @@ Module Module_NH
         fg1.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
         ' With no rows left, each added row is the last one, so Rows.Count - 1 addresses it below.
         fg1.Rows.Count = 0
-        Dim _dbDataContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim _dbDataContext As New MyDatabaseContext(g_strConnectionString)
         ' The queries are read-only, so change tracking is switched off.
         _dbDataContext.ObjectTrackingEnabled = False
         Dim qry_Employees, qry_Emps_PayInfo, qry As Object

@@ -4,7 +4,7 @@ Imports System.Data.SqlServerCe
 
 Module Module_NJ
     Friend Function GetStateSUIRateForNJ(ByVal strYear As String, ByVal strState As String) As Decimal
-        Dim DB As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim DB As New MyDatabaseContext(g_strConnectionString)
         DB.ObjectTrackingEnabled = False
 
         GetStateSUIRateForNJ = 0
@@ -25,7 +25,7 @@ Module Module_NJ
     End Function
 
     Friend Function GetStateSDIRateForNJ(ByVal strYear As String, ByVal strState As String) As Decimal
-        Dim DB As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim DB As New MyDatabaseContext(g_strConnectionString)
         DB.ObjectTrackingEnabled = False
 
         GetStateSDIRateForNJ = 0
@@ -47,7 +47,7 @@ Module Module_NJ
     ''' </summary>
     Friend Sub GetNewJerseyEmployersReportOfWagesInformation(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal strState As String, ByVal strCode As Long, ByVal EmployeeID As Long, ByRef dblHoursWorked As Decimal, ByRef dblWages As Decimal)
         Try
-            Dim DB As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim DB As New MyDatabaseContext(g_strConnectionString)
             DB.ObjectTrackingEnabled = False
 
             Dim strSUI As String = String.Empty
@@ -106,7 +106,7 @@ Module Module_NJ
     Friend Sub GetPaymentsAmountForNJ927(ByVal intYear As Integer, ByVal intQuarter As Integer, ByRef dblSWTAmount As Decimal, ByRef dblSUIAmount As Decimal)
         dblSWTAmount = 0
         dblSUIAmount = 0
-        Dim DB As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim DB As New MyDatabaseContext(g_strConnectionString)
         DB.ObjectTrackingEnabled = False
         Dim TaxInfo As Object = Nothing
         Dim Row As Object
@@ -204,7 +204,7 @@ Module Module_NJ
         Try
             Dim lngID As Long = 0
             Dim strTemp As String = String.Empty
-            Dim DB As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim DB As New MyDatabaseContext(g_strConnectionString)
             Dim ObjectsNJ As Object = Nothing
 
             strTemp = "New Jersey Department of Labor"
@@ -260,7 +260,7 @@ Module Module_NJ
         value = 0
 
         Try
-            Dim DB As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim DB As New MyDatabaseContext(g_strConnectionString)
             DB.ObjectTrackingEnabled = False
 
             ' Find alternate ID for descriptins.

@@ -14,7 +14,7 @@ Module Module_OH
     ''' </summary>
     Friend Sub UpdateAddCodeAfterEditCheck(ByVal lnId As Long, ByVal strAddCode As String)
         Try
-            Using dbMyDB As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using dbMyDB As New MyDatabaseContext(g_strConnectionString)
                 dbMyDB.ExecuteCommand(Constants.cUpdate & Constants.TableName.PR_DeductionInformation & Constants.vbCrLf &
                                       Constants.cSet & Constants.vbCrLf &
                                       strAddCode & Constants.cEqual & Constants.cZero & Constants.vbCrLf &
@@ -37,7 +37,7 @@ Module Module_OH
         Try
             ' Both statements run on one context. If the first throws, the second never runs, and
             ' the empty Catch hides the failure.
-            Using dbMyDB As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using dbMyDB As New MyDatabaseContext(g_strConnectionString)
                 dbMyDB.ExecuteCommand(Constants.cUpdate & Constants.TableName.PR_PayInformation & Constants.vbCrLf &
                                       Constants.cSet & Constants.vbCrLf &
                                       Constants.Field.PR_PayInformation.StateCode & Constants.cEqual & Constants.cQuote & Constants.State.OH & Constants.cQuote & Constants.vbCrLf &
@@ -77,7 +77,7 @@ Module Module_OH
     ''' Only checks with CheckType 2 and a CheckDate from datFirstDay through datLastDay inclusive
     ''' count.
     ''' </summary>
-    Friend Sub GetSchoolDistrictSubjestWagesInformation(ByVal dbMyDB As WindowsApplication_PR.MyDatabaseContext,
+    Friend Sub GetSchoolDistrictSubjestWagesInformation(ByVal dbMyDB As MyDatabaseContext,
                                                         ByVal datFirstDay As Date, ByVal datLastDay As Date,
                                                         ByVal strState As String, ByVal strSchoolDistrictCode As Long,
                                                         ByVal EmployeeID As Long,
@@ -227,7 +227,7 @@ Module Module_OH
         ' Sums the school-district-tax wages from all four Ohio account slots of every W-2 record
         ' for intYear.
         Dim lnOhioSDT                       As Decimal = 0D
-        Dim cnW2Input                       As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim cnW2Input                       As New MyDatabaseContext(g_strConnectionString)
         ' Tracking is off because these rows are only read.
         cnW2Input.ObjectTrackingEnabled = False
         Dim objW2Information                As Object = Nothing

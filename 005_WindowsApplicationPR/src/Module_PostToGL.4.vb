@@ -10,7 +10,7 @@ Partial Module Module_PostToGL
 
 
     Friend Function GetWorkCompAmountForPostToGL(ByVal datFirstDay As Date, ByVal datLastDay As Date, Optional ByVal strState As String = Nothing) As Decimal
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         db.ObjectTrackingEnabled = False
         Dim groupResult As Object = Nothing
         Dim WCTotal As Decimal = 0

@@ -145,7 +145,7 @@ Partial Module Module_PostToGL
                         ' q1 is still a database query, so filtering it here sends one more query
                         ' for every check.
                         objRows = From ect In q1 Where ect.PostID = cf.Id
-                        For Each c1 In objRows
+                        For Each c1 As Object In objRows
                             If cf.PR_EmployeeInfo.FWT AndAlso c1.FWT Then
                                 decBeforeFWT += c1.TotalAmount
                             End If

@@ -79,7 +79,7 @@ Partial Module Module_PrintChecks
                         End If
                     Else
                         'variables of Date For Vacation And Sick time Calculation are null
-                        DORVOLIOMessageBoxShow(15, "DateOfHired")
+                        AMEMessageBoxShow(15, "DateOfHired")
                         Exit Sub
                     End If
                 Else

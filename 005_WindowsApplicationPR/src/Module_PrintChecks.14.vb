@@ -68,8 +68,8 @@ Partial Module Module_PrintChecks
 
         Try
 
-            Dim db As WindowsApplication_PR.MyDatabaseContext
-            db = New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim db As MyDatabaseContext
+            db = New MyDatabaseContext(Utility.g_strConnectionString)
 
             Dim objMainSecurity As WELSANOR.MainSecurityManager
             objMainSecurity = New WELSANOR.MainSecurityManager

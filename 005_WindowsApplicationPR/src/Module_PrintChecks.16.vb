@@ -34,7 +34,7 @@ Partial Module Module_PrintChecks
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
         End If
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' The company details are read once and reused on every check. First throws if the
             ' company row is missing.
             Dim Obj = (From lst_Main_BusinessInfo In db.Main_BusinessInfo Where lst_Main_BusinessInfo.BusinessID = g_strMyCompanyID Select lst_Main_BusinessInfo.BusinessName, Line1 = lst_Main_BusinessInfo.Main_AddressInfo.Address1, Line2 = lst_Main_BusinessInfo.Main_AddressInfo.Address2, Line3 = String.Concat(lst_Main_BusinessInfo.Main_AddressInfo.City, ", ", lst_Main_BusinessInfo.Main_AddressInfo.State, " ", lst_Main_BusinessInfo.Main_AddressInfo.Zip)).First

@@ -457,16 +457,16 @@ Partial Module Module_PrintChecks
                             rectArea.X = intLeftMargin + intXCodePosition
                             ' Labels of 17 or more characters are cut to their first 16. A
                             ' 20-character label prints 16, and a 16-character label prints whole.
-                            If itmInfo.m_Label1.Length < 17 Then
-                                C1PdfDocument1.DrawString(itmInfo.m_Label1, text8, Brushes.Black, rectArea, sf)
+                            If itmInfo._p1.Length < 17 Then
+                                C1PdfDocument1.DrawString(itmInfo._p1, text8, Brushes.Black, rectArea, sf)
                             Else
-                                C1PdfDocument1.DrawString(itmInfo.m_Label1.Substring(0, 16), text8, Brushes.Black, rectArea, sf)
+                                C1PdfDocument1.DrawString(itmInfo._p1.Substring(0, 16), text8, Brushes.Black, rectArea, sf)
                             End If
                             ' A zero value leaves the amount column blank. Other values use
                             ' "#0.00", so 5 prints as "5.00" and 0.5 as "0.50".
-                            If Not itmInfo.m_Value1 = 0 Then
+                            If Not itmInfo._p2 = 0 Then
                                 rectArea.X = intLeftMargin + intVoucherLinePosition
-                                C1PdfDocument1.DrawString(Format(itmInfo.m_Value1, "#0.00"), text8, Brushes.Black, rectArea, sf)
+                                C1PdfDocument1.DrawString(Format(itmInfo._p2, "#0.00"), text8, Brushes.Black, rectArea, sf)
                             End If
                             ' This saves the first-stub Y so that drawing the second-stub copy
                             ' does not move the loop's row. Rows are 15 apart, starting 70 below
@@ -474,14 +474,14 @@ Partial Module Module_PrintChecks
                             intTempPositionY = rectArea.Y
                             rectArea.Y += intMainRoutingPosition
                             rectArea.X = intLeftMargin + intXCodePosition
-                            If itmInfo.m_Label1.Length < 17 Then
-                                C1PdfDocument1.DrawString(itmInfo.m_Label1, text8, Brushes.Black, rectArea, sf)
+                            If itmInfo._p1.Length < 17 Then
+                                C1PdfDocument1.DrawString(itmInfo._p1, text8, Brushes.Black, rectArea, sf)
                             Else
-                                C1PdfDocument1.DrawString(itmInfo.m_Label1.Substring(0, 16), text8, Brushes.Black, rectArea, sf)
+                                C1PdfDocument1.DrawString(itmInfo._p1.Substring(0, 16), text8, Brushes.Black, rectArea, sf)
                             End If
-                            If Not itmInfo.m_Value1 = 0 Then
+                            If Not itmInfo._p2 = 0 Then
                                 rectArea.X = intLeftMargin + intVoucherLinePosition
-                                C1PdfDocument1.DrawString(Format(itmInfo.m_Value1, "#0.00"), text8, Brushes.Black, rectArea, sf)
+                                C1PdfDocument1.DrawString(Format(itmInfo._p2, "#0.00"), text8, Brushes.Black, rectArea, sf)
                             End If
                             rectArea.Y = intTempPositionY
                             rectArea.Y += 15

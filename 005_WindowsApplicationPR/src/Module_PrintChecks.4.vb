@@ -45,7 +45,7 @@ Partial Module Module_PrintChecks
         End If
 
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             Dim fontPayToLabel As Font = New Font(strFont, 11)
             Dim fontBodyText As Font = New Font(strFont, 9)

@@ -17,7 +17,7 @@ Partial Module Module_PrintChecks
                                        datDate1 As Date,
                                        datDate2 As Date) As Boolean
         Try
-            Dim dbUtility As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim dbUtility As New MyDatabaseContext(g_strConnectionString)
             Dim blnHaveReg As Boolean = False
 
             ' Every earning description the employee had on a non-voided check of type 2 in the
@@ -39,7 +39,7 @@ Partial Module Module_PrintChecks
 
                 ' Totals below only count non-voided checks of this employee in the range whose Id
                 ' is at most id, so later checks are left out.
-                For Each r As WindowsApplication_PR.PR_PayInformation In lstPay
+                For Each r As PR_PayInformation In lstPay
                     If r.PayMethod = CStr(1) Then
                         If r.RegHours <> 0 Then
                             ' Regular amount at this row's rate. sumRegOther adds the PayMethod 1

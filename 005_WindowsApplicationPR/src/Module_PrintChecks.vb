@@ -10,7 +10,7 @@ Partial Module Module_PrintChecks
 
     Friend Sub UpdateCheckNumber(ByVal id As Long, ByVal intNewCheckNumber As Integer)
         Try
-            Using db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ExecuteCommand("UPDATE tblAccountCheckRegister SET intCheckNumber = " & intNewCheckNumber & " WHERE id = " & id & "")
             End Using
         Catch ex As Exception

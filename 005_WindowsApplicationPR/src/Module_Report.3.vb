@@ -15,7 +15,7 @@ Partial Module Module_Report
         Dim _rect As RectangleF = _c1pdf.PageRectangle
         Dim sf As New StringFormat
         Dim _linkRect As RectangleF
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
 
         Dim intCountEmp As Integer = 0
         Dim strPayRate As String = String.Empty

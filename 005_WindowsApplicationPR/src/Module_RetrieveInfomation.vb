@@ -339,4 +339,26 @@ Module Module_RetrieveInfomation
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Total of one deduction (a PR_Descriptions ID) withheld from an employee on the payroll checks of a
+    ''' year, as a positive amount; with a state, only that state's deduction rows count.
+    ''' </summary>
+    Friend Function RetrieveDeductionAmount(ByVal strYear As String, ByVal EmployeeID As Long, ByVal lngDescriptionID As Long, ByVal strState As String) As Decimal
+        Try
+            Dim datFirstDay As New Date(CInt(strYear), 1, 1)
+            Dim datLastDay As New Date(CInt(strYear), 12, 31)
+            Using dbContext As New MyDatabaseContext(g_strConnectionString)
+                dbContext.ObjectTrackingEnabled = False
+                Dim rows = (From d In dbContext.PR_DeductionInformation
+                            Where d.IdDescription = lngDescriptionID And d.Main_CheckRegister.IdEmployee = EmployeeID And
+                                  d.Main_CheckRegister.CheckType = 2 And Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
+                                  d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay
+                            Select d.Amount, d.StateCode).ToList
+                Return Math.Abs(rows.Where(Function(r) String.IsNullOrEmpty(strState) OrElse String.Equals(r.StateCode, strState, StringComparison.OrdinalIgnoreCase)).Sum(Function(r) r.Amount.GetValueOrDefault))
+            End Using
+        Catch ex As Exception
+            Return 0
+        End Try
+    End Function
+
 End Module

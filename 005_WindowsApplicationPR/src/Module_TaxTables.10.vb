@@ -274,6 +274,20 @@ Partial Module Module_TaxTables
         _LocalTax = 7
         _LocalOtherTax = 8
         _EarnedIncomeCredit = 9
+        FederalIncome = _FederalWithholding
+        Social_Security = _SocialSecurity
+        Medicare = _Medicare
+        State_Income = _StateWithholding
+        State_Other = _StateOther
+        Local_Income = _LocalTax
+    End Enum
+
+    ' Filing statuses as the federal tax table codes them (Code 4 to 7).
+    Public Enum _FilingStatusTypes
+        single_or_married_filing_separately = 4
+        married_filing_jointly = 5
+        head_of_household = 6
+        qualifying_surviving_spouse = 7
     End Enum
 
     Public Enum PreTaxTypeLimit
@@ -281,6 +295,9 @@ Partial Module Module_TaxTables
         _401KOver50 = 2
         _SimpleIRA = 3
         _SimpleIRAOver50 = 2
+        EmployeeSocialSecurityTaxLimit = 4
+        EmployerSocialSecurityTaxLimit = 5
+        EmployerFuileTaxLimit = 6
     End Enum
 
 End Module

@@ -15,7 +15,7 @@ Module Module_TimeCard
         ' and the result stays False.
         CheckTimeCardExistingEntries = False
         Try
-            Using objData As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using objData As New MyDatabaseContext(g_strConnectionString)
                 ' Tracking is off because this is a read-only lookup.
                 objData.ObjectTrackingEnabled = False
                 Dim result = From tc In objData.PR_TimeCard
@@ -23,7 +23,7 @@ Module Module_TimeCard
                              Where td.DateTimeCard = CDate(strDate) And tc.EmployeeID = EmployeeID
                              Select tc.Id
                 Dim obj = result.FirstOrDefault
-                If obj IsNot Nothing Then
+                If obj <> 0 Then
                     CheckTimeCardExistingEntries = True
                 End If
             End Using
@@ -34,7 +34,7 @@ Module Module_TimeCard
     Friend Sub UpdateTimecardStamp(ByVal EntriesID As Long)
 
         Try
-            Using objData As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using objData As New MyDatabaseContext(g_strConnectionString)
                 Dim objTimeCard As PR_TimeCard = (From tc In objData.PR_TimeCard
                                                   Where tc.Id.Equals(EntriesID)).First
                 If objTimeCard IsNot Nothing Then
@@ -50,7 +50,7 @@ Module Module_TimeCard
     Friend Sub DeleteTimecardDetails(ByVal EntriesID As Long)
 
         Try
-            Using objData As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using objData As New MyDatabaseContext(g_strConnectionString)
                 ' Removes every detail row of the card but keeps the PR_TimeCard row. With no
                 ' matching rows, SubmitChanges has nothing to send.
                 Dim objDetailResult = From td In objData.PR_TimeCardDetails
@@ -312,7 +312,7 @@ Module Module_TimeCard
     End Sub
     Friend Sub GetPayrollSetupInfomation(ByRef intOTHours As Integer, ByRef intDTHours As Integer, ByRef blnDaily As Boolean)
         Try
-            Using objData As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using objData As New MyDatabaseContext(g_strConnectionString)
                 objData.ObjectTrackingEnabled = False
                 ' Reads only the setup row with Id 1. On failure the ByRef values are left
                 ' unchanged.
@@ -342,7 +342,7 @@ Module Module_TimeCard
     ''' </summary>
     Friend Sub GetTimeCardHours(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal lnEmployeeID As Long, ByRef intRegHours As Integer, ByRef intOTHours As Integer, ByRef intDTHours As Integer)
         Try
-            Using objData As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using objData As New MyDatabaseContext(g_strConnectionString)
                 objData.ObjectTrackingEnabled = False
                 Dim result = From tc In objData.PR_TimeCard
                              Join td In objData.PR_TimeCardDetails On tc.Id Equals td.PostID
@@ -373,7 +373,7 @@ Module Module_TimeCard
         End With
 
         Try
-            Using objData As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using objData As New MyDatabaseContext(g_strConnectionString)
                 objData.ObjectTrackingEnabled = False
 
                 ' An employee ID of 0 lists every employee. Otherwise only that employee's entries

@@ -14,7 +14,7 @@ Partial Module Module_WA
         Try
 
             Dim strDeduction As String = String.Empty
-            Dim db = New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db = New MyDatabaseContext(g_strConnectionString)
             ' This must be set before any query runs on this context, or LINQ to SQL throws.
             db.ObjectTrackingEnabled = False
 

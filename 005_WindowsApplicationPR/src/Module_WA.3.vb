@@ -2,7 +2,7 @@ Partial Module Module_WA
     Friend Function GetNumberOfEmployeesForWA(datFirstDay As DateTime, datLastDay As DateTime, Optional blnFlagCorporateOfficerOnly As Boolean = False) As Integer
         Dim intEmployee As Integer = 0
 
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         db.ObjectTrackingEnabled = False
 
         Dim lstEmployee As Object = Nothing

@@ -27,7 +27,7 @@ Partial Module Module_WA
         ' value.
         dblTotalAmount = 0.0
 
-        Dim CCSDB As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim CCSDB As New MyDatabaseContext(g_strConnectionString)
         ' The queries only read, so change tracking is turned off.
         CCSDB.ObjectTrackingEnabled = False
         Try

@@ -11,7 +11,7 @@ Partial Module Module_WA
 
     Friend Sub DeleteRiskClass(ByVal id As Long)
         Try
-            Dim DB As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim DB As New MyDatabaseContext(g_strConnectionString)
 
             ' SingleOrDefault throws if more than one row has this Id in g_Year. The error goes to
             ' the message box and nothing is deleted.
@@ -28,13 +28,13 @@ Partial Module Module_WA
             End If
 
         Catch ex As Exception
-            AMEMessageBoxShow(msgType.ERR, ex.Message)
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 
     Friend Sub DeleteLocalityRiskClass(ByVal strRiskClass As String)
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             ' This matches every row with this TaxCode, whatever its State or TaxType. All of them
             ' are removed in one SubmitChanges.

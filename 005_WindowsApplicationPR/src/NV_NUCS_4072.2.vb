@@ -13,7 +13,7 @@ Partial Class NV_NUCS_4072
         C1FlexGrid.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
         C1FlexGrid.Rows.Count = 0
 
-        Dim dbContext As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim dbContext As New MyDatabaseContext(g_strConnectionString)
         ' Tracking is off because the results are only read.
         dbContext.ObjectTrackingEnabled = False
 

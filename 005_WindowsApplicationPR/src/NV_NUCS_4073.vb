@@ -44,7 +44,7 @@ Class NV_NUCS_4073
         ' RetrieveInfomation.
         C1FlexGrid1.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
         C1FlexGrid1.Rows.Count = 0
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         db.ObjectTrackingEnabled = False
         Dim _SUIItemsys As Object
         _SUIItemsys = Nothing

@@ -7,12 +7,18 @@ Public Enum AME_Form
     _PR_Employee = 5
     _PR_CustomReport = 6
     _PR_TaxDepositPayee = 7
+    frmCheckRegister = 8
+    frmCheckRegisterWithdrawals = 9
+    _PR_PayType = _PR_PayTypes
+    _PR_Employees = _PR_Employee
 End Enum
 Public Enum AME_PR_Types
     _PayType = 0
     _MiscDeduction = 1
     _PreTaxDeduction = 2
     _StdTax = 3
+    g_PAY_TYPE = _PayType
+    g_PRE_DEDUCTION = _PreTaxDeduction
 End Enum
 ''' <summary>
 ''' An unassigned AME_Status defaults to 0, which is _Add, not _View.
@@ -32,8 +38,11 @@ Public Enum PR_TypeEntries
     _ATF = 2
     _NTG = 3
     _EditCheck = 4
+    _Holiday = 5
+    _TL = 6
+    None = 7
 End Enum
-Public Class Class_Mail
+Partial Public Class Class_Mail
 
 
 End Class

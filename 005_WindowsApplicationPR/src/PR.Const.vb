@@ -42,6 +42,9 @@ Public Enum PR_StateIDType
     _SWTID = 0
     _SUIID = 1
     _PFMLID = 2
+    SWT = _SWTID
+    SUI = _SUIID
+    State = _PFMLID
 End Enum
 Public Enum PR_Subject
     _FWT = 0
@@ -58,6 +61,30 @@ Public Enum PR_Subject
     _Agricultural = 11
     _OtherEmploymentTax = 12
     _PFL = 13
+    All = 14
+    FUTA = _FUTA
+    FICA = _FICA
+    _City = _Local
+    _OCity = _LocalOther
+    State_Withholding = _SWT
+    State_Unemployment = _SUI
+    State_Other = _StateOther
+    State_Local = _Local
+    State_OtherLocal = _LocalOther
+    Other_Employment_Tax = _OtherEmploymentTax
+    Agricultural_Tax = _Agricultural
+    State_Family_Leave = _PFL
+    tbl_PR_StandardTaxWithHold = _FWT
+    tbl_PR_S_FUTA = _FUTA
+    tbl_PR_S_FICA = _FICA
+    tbl_PR_S_State = _SWT
+    tbl_PR_S_SUI = _SUI
+    tbl_PR_S_Other = _StateOther
+    tbl_PR_S_Local = _Local
+    tbl_PR_S_OtherLocal = _LocalOther
+    tbl_PR_S_OtherEmploymentTax = _OtherEmploymentTax
+    tbl_PR_S_Agricultural = _Agricultural
+    tbl_PR_S_FamLeaveTax = _PFL
 End Enum
 ''' <summary>
 ''' Declared out of numeric order and skipping 37. [Enum].GetValues returns values sorted, so that

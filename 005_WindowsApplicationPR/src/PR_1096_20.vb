@@ -15,11 +15,11 @@ Partial Class PR_1096_20
             TextBox7.Text = ""
 
             'retriecve
-            Dim db = New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db = New MyDatabaseContext(g_strConnectionString)
             ' The rows are only read and summed, so change tracking is turned off and they cannot
             ' be submitted back through this context.
             db.ObjectTrackingEnabled = False
-            Dim alist1099 As List(Of WindowsApplication_PR.Main_1099) = (From p In db.Main_1099
+            Dim alist1099 As List(Of Main_1099) = (From p In db.Main_1099
                                 Where p.Payroll And p.Year = g_Year
                                 ).ToList
 

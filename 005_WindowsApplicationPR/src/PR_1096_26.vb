@@ -20,8 +20,8 @@ Friend Class PR_1096_26
             TextBox6.Text = ""
             TextBox7.Text = ""
 
-            Dim db As WindowsApplication_PR.MyDatabaseContext = _
-                New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As MyDatabaseContext = _
+                New MyDatabaseContext(g_strConnectionString)
             db.ObjectTrackingEnabled = False 'For Read Only
             ' The query runs only at ToList. It needs cmb1099Form to have a selected item. Any
             ' failure leaves the three totals blank, since they were cleared first.

@@ -55,7 +55,7 @@ Partial Friend Class PR_1099_Print
 
         Try
             Dim obj_1099 As Object
-            Dim obj_employ As WindowsApplication_PR.PR_EmployeeInfo
+            Dim obj_employ As PR_EmployeeInfo
             Dim ii_1099ID As Long
             Dim i As Integer
 
@@ -65,7 +65,7 @@ Partial Friend Class PR_1099_Print
             sf.Alignment = StringAlignment.Near
 
             ' One context serves every lookup in the run.
-            Dim dbContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim dbContext As New MyDatabaseContext(g_strConnectionString)
             rectClip = New RectangleF(x, y, 1000, 25)
             ii_1099ID = 0
             For i = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1

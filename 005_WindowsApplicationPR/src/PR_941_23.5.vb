@@ -154,7 +154,7 @@ Partial Class PR_941_23
             If CheckBox1.Checked Then
                 RectF.Y = Y + CheckBox1.Location.Y * LineSpacing - 5
                 RectF.X = X + CheckBox1.Location.X * CharacterSpacing
-                C1PdfDocument1.DrawString(CheckBox2, font, Brushes.Black, RectF, sf)
+                C1PdfDocument1.DrawString("X", font, Brushes.Black, RectF, sf)
             End If
 
 

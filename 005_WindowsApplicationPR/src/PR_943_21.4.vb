@@ -9,14 +9,6 @@ Partial Friend Class PR_943_21
     Friend WithEvents TextBox33 As System.Windows.Forms.TextBox
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
 
-    ''' <summary>
-    ''' VB Collections are 1-based, so each month needs at least 31 items and each totals collection
-    ''' 12.
-    ''' </summary>
-    Dim TotalMounths_1, TotalMounths_2 _
-                                        , Month_1, Month_2, Month_3, Month_4, Month_5 _
-                                        , Month_6, Month_7, Month_8, Month_9 _
-                                        , Month_10, Month_11, Month_12 As Collection
 
 
     Private Sub GetTaxLiability(ByVal datFirstDay As Date, ByVal datLastDay As Date,
@@ -38,7 +30,7 @@ Partial Friend Class PR_943_21
         Dim dblDayTot As Decimal
 
         Try
-            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, dblEmployeeTips, dblEmployeeCheckedTips,
+            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, dblEmployeeTips, dblEmployeeCheckedTips,
                                                   dblEmployeeWagesToSSTax, dblEmployeeWagesToMedTax, dblEmployeeWagesToHiMedTax, 2, True)
 
             FedLiab = 0
@@ -65,15 +57,15 @@ Partial Friend Class PR_943_21
                         ' so rounding applies to each part, not to the sum. Tips use the Social
                         ' Security rate and checked tips use the Medicare rate.
                         FedLiab = CDec(Val(Format(CDec(dblEmployeeTips(intMonth, intDay)) _
-                                                    * Utility.g_dblRateEmployeeSS, DisplayFormat.CurrencyInput)) _
+                                                    * Utility.g_dblRateEmployeeSS, "0.00")) _
                                              + Val(Format(CDec(dblEmployeeWagesToSSTax(intMonth, intDay)) _
-                                               * Utility.g_dblRateEmployeeSS, DisplayFormat.CurrencyInput)) _
+                                               * Utility.g_dblRateEmployeeSS, "0.00")) _
                                              + Val(Format(CDec(dblEmployeeCheckedTips(intMonth, intDay)) _
-                                                 * Utility.g_dblRateEmployeeMed, DisplayFormat.CurrencyInput)) _
+                                                 * Utility.g_dblRateEmployeeMed, "0.00")) _
                                              + Val(Format(CDec(dblEmployeeWagesToMedTax(intMonth, intDay)) _
-                                               * Utility.g_dblRateEmployeeMed, DisplayFormat.CurrencyInput)) _
+                                               * Utility.g_dblRateEmployeeMed, "0.00")) _
                                              + Val(Format(CDec(dblEmployeeWagesToHiMedTax(intMonth, intDay)) _
-                                                 * Utility.g_dblRateAddHiMed, DisplayFormat.CurrencyInput)))
+                                                 * Utility.g_dblRateAddHiMed, "0.00")))
 
                         ' CDate reads this string under the current culture, which must take the
                         ' month first.

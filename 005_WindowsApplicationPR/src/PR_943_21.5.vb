@@ -24,7 +24,7 @@ Partial Friend Class PR_943_21
         Dim rowsTotalAmount As List(Of Long?)
         Dim myObjRowTotalAmount As Object
 
-        Dim MyDB As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim MyDB As New MyDatabaseContext(g_strConnectionString)
         MyDB.ObjectTrackingEnabled = False
 
         ' The limit is read once for the year of datFirstDay, so the period should not span

@@ -77,13 +77,13 @@ Partial Class PR_943_22
         Try
             Dim CompanyInfoHashTable As New Hashtable
             Call RetrieveCompanyInfomation(CompanyInfoHashTable)
-            TextBox1.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_ID)
-            TextBox2.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_NAME)
-            TextBox3.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_ADD1)
-            TextBox4.Text = CompanyInfoHashTable.Item(CODE_ADD_2)
-            TextBox5.Text = CompanyInfoHashTable.Item(CODE_CITY_NAME)
-            TextBox6.Text = CompanyInfoHashTable.Item(CODE_STATE_NAME)
-            TextBox7.Text = CompanyInfoHashTable.Item(CODE_ZIP_CODE)
+            TextBox1.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eFederalID)
+            TextBox2.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eBusinessName)
+            TextBox3.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eAddress1)
+            TextBox4.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eAddress2)
+            TextBox5.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eCity)
+            TextBox6.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eState)
+            TextBox7.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eZip)
 
             ' Each character of the year goes into its own box. The four boxes in myTextBoxArray2
             ' fit a four-digit year, so 2022 becomes "2", "0", "2", "2".
@@ -91,21 +91,21 @@ Partial Class PR_943_22
             For index = 0 To strAccountNumber.Length - 1
                 myTextBoxArray2(index).Text = strAccountNumber(index).ToString
             Next
-            TextBox48.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_NAME)
-            TextBox49.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_ID)
-            TextBox160.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_ID)
-            TextBox159.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_NAME)
-            TextBox158.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_ADD1)
-            TextBox157.Text = CompanyInfoHashTable.Item(CODE_ADD_2)
-            TextBox156.Text = CompanyInfoHashTable.Item(CODE_CITY_NAME)
-            TextBox155.Text = CompanyInfoHashTable.Item(CODE_STATE_NAME)
-            TextBox154.Text = CompanyInfoHashTable.Item(CODE_ZIP_CODE)
+            TextBox48.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eBusinessName)
+            TextBox49.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eFederalID)
+            TextBox160.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eFederalID)
+            TextBox159.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eBusinessName)
+            TextBox158.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eAddress1)
+            TextBox157.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eAddress2)
+            TextBox156.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eCity)
+            TextBox155.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eState)
+            TextBox154.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eZip)
             ''preparer Information Section
             Dim PreparerInforHashTable As New Hashtable
             Call RetrievePreparerInformation(PreparerInforHashTable)
-            TextBox34.Text = PreparerInforHashTable.Item(CODE_PREPARE_CPA_PTIN)
-            TextBox35.Text = PreparerInforHashTable.Item(CODE__PREPARE_EFIN)
-            strAccountNumber = PreparerInforHashTable.Item(CODE__PREPARE_EMPLOYER_ZIP)
+            TextBox34.Text = PreparerInforHashTable.Item(17)
+            TextBox35.Text = PreparerInforHashTable.Item(18)
+            strAccountNumber = PreparerInforHashTable.Item(19)
             ' Trimming keeps leading spaces out of the boxes. A missing entry trims to an empty
             ' string, and then no box is filled.
             strAccountNumber = Trim(strAccountNumber)
@@ -114,21 +114,21 @@ Partial Class PR_943_22
             For index = 0 To Math.Min(strAccountNumber.Length, myTextBoxArray1.Length) - 1
                 myTextBoxArray1(index).Text = strAccountNumber(index).ToString
             Next
-            TextBox443.Text = PreparerInforHashTable.Item(CODE_PREPARE_TELEPHONE)
-            TextBox43.Text = PreparerInforHashTable.Item(CODE_PREPARE_CELLPHONE)
+            TextBox443.Text = PreparerInforHashTable.Item(0)
+            TextBox43.Text = PreparerInforHashTable.Item(2)
             If g_blnDefaultUseCompanyPreparerInformationForSigner_Setup = True Then
-                TextBox441.Text = CompanyInfoHashTable.Item(CODE_EMPLOYER_POC)
-                TextBox41.Text = CompanyInfoHashTable.Item(CODE_EMAIL)
+                TextBox441.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eSignerName)
+                TextBox41.Text = CompanyInfoHashTable.Item(eNumCompanyInfoColumns.eSignerTitle)
             Else
-                TextBox441.Text = PreparerInforHashTable.Item(CODE_SIGNER_NAME)
-                TextBox41.Text = PreparerInforHashTable.Item(CODE_EMAIL_SIGNER)
+                TextBox441.Text = PreparerInforHashTable.Item(20)
+                TextBox41.Text = PreparerInforHashTable.Item(21)
             End If
 
             ' A key that is absent yields Nothing, which joins as empty text, leaving extra
             ' spaces.
             TextBox44.Text = PreparerInforHashTable.Item(3) & " " & PreparerInforHashTable.Item(5) & " " & PreparerInforHashTable.Item(23) & " " & PreparerInforHashTable.Item(24)
-            TextBox46.Text = PreparerInforHashTable.Item(CODE_PREPARE_CO_NAME)
-            TextBox442.Text = PreparerInforHashTable.Item(CODE__PREPARE_EMPLOYER_EIN)
+            TextBox46.Text = PreparerInforHashTable.Item(7)
+            TextBox442.Text = PreparerInforHashTable.Item(6)
 
         Catch ex As Exception
             ' Any failure stops the filling at that point, so later boxes stay as they were.

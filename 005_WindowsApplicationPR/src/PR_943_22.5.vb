@@ -25,11 +25,11 @@ Partial Class PR_943_22
         Dim intFederalMaritalStatus As Integer
         '*******************
         '  Splits the transactions in pay info to make it a child of pay info
-        Dim mDB As WindowsApplication_PR.MyDatabaseContext
+        Dim mDB As MyDatabaseContext
 
         Dim hstWagesTotals As New Hashtable
         '*******************
-        mDB = New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+        mDB = New MyDatabaseContext(Utility.g_strConnectionString)
         ' These queries only read, so change tracking is off. It must be set before the first
         ' query on this context.
         mDB.ObjectTrackingEnabled = False

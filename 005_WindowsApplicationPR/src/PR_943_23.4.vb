@@ -23,7 +23,7 @@ Partial Class PR_943_23
 
         Dim listCheckItems As Object
 
-        Dim dataMyDatabaseContext As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim dataMyDatabaseContext As New MyDatabaseContext(g_strConnectionString)
 
         Dim hashEmployeesPrinted As New Hashtable
 

@@ -12,7 +12,7 @@ Partial Friend Class PR_943_24
         Dim datFirstYearDay = datFirstDay
         Dim datLastYearDay = datLastDay
         Dim colEmployeeIdsHash As New Hashtable
-        Dim MyOpenDataContext As New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+        Dim MyOpenDataContext As New MyDatabaseContext(Utility.g_strConnectionString)
         ' Rows are only read, so entity change tracking is turned off.
         MyOpenDataContext.ObjectTrackingEnabled = False
 

@@ -167,7 +167,7 @@ Partial Friend Class PR_943_25
         Try
             Dim hsCompanyTable As New Hashtable
             RetrieveCompanyInfomation(hsCompanyTable)
-            strInfo = hsCompanyTable(CurrentCompanyType.Company_EIN)
+            strInfo = hsCompanyTable(eNumCompanyInfoColumns.eFederalID)
             ' A nonzero length counts as True, so a missing EIN leaves the digit boxes blank.
             If Len(strInfo) Then
                 strInfo = Trim(strInfo)
@@ -180,29 +180,29 @@ Partial Friend Class PR_943_25
             End If
 
             ' These fields show the EIN as stored, hyphens included.
-            TextBox456.Text = hsCompanyTable(CurrentCompanyType.Company_EIN)
-            TextBox454.Text = hsCompanyTable(CurrentCompanyType.Company_Name)
-            TextBox2.Text = hsCompanyTable(CurrentCompanyType.Company_Name)
-            TextBox3.Text = hsCompanyTable(CurrentCompanyType.Company_TradeName)
-            TextBox4.Text = hsCompanyTable(CurrentCompanyType.Company_Address)
-            TextBox5.Text = hsCompanyTable(CurrentCompanyType.Company_City)
-            TextBox6.Text = hsCompanyTable(CurrentCompanyType.Company_State)
-            TextBox7.Text = hsCompanyTable(CurrentCompanyType.Company_Zipcode)
+            TextBox456.Text = hsCompanyTable(eNumCompanyInfoColumns.eFederalID)
+            TextBox454.Text = hsCompanyTable(eNumCompanyInfoColumns.eBusinessName)
+            TextBox2.Text = hsCompanyTable(eNumCompanyInfoColumns.eBusinessName)
+            TextBox3.Text = hsCompanyTable(eNumCompanyInfoColumns.eOwnerName)
+            TextBox4.Text = hsCompanyTable(eNumCompanyInfoColumns.eAddress1)
+            TextBox5.Text = hsCompanyTable(eNumCompanyInfoColumns.eCity)
+            TextBox6.Text = hsCompanyTable(eNumCompanyInfoColumns.eState)
+            TextBox7.Text = hsCompanyTable(eNumCompanyInfoColumns.eZip)
             strInfo = g_Year.ToString
             ' A four-digit year fills the four year boxes one digit each.
             For i As Integer = 0 To strInfo.Length - 1
                 myTextBoxArray2(i).Text = strInfo.Chars(i).ToString
             Next
-            TextBox48.Text = hsCompanyTable(CurrentCompanyType.Company_Name)
-            TextBox49.Text = hsCompanyTable(CurrentCompanyType.Company_EIN)
+            TextBox48.Text = hsCompanyTable(eNumCompanyInfoColumns.eBusinessName)
+            TextBox49.Text = hsCompanyTable(eNumCompanyInfoColumns.eFederalID)
 
-            TextBox160.Text = hsCompanyTable(CurrentCompanyType.Company_EIN)
-            TextBox159.Text = hsCompanyTable(CurrentCompanyType.Company_Name)
-            TextBox158.Text = hsCompanyTable(CurrentCompanyType.Company_TradeName)
-            TextBox157.Text = hsCompanyTable(CurrentCompanyType.Company_Address)
-            TextBox156.Text = hsCompanyTable(CurrentCompanyType.Company_City)
-            TextBox155.Text = hsCompanyTable(CurrentCompanyType.Company_State)
-            TextBox154.Text = hsCompanyTable(CurrentCompanyType.Company_Zipcode)
+            TextBox160.Text = hsCompanyTable(eNumCompanyInfoColumns.eFederalID)
+            TextBox159.Text = hsCompanyTable(eNumCompanyInfoColumns.eBusinessName)
+            TextBox158.Text = hsCompanyTable(eNumCompanyInfoColumns.eOwnerName)
+            TextBox157.Text = hsCompanyTable(eNumCompanyInfoColumns.eAddress1)
+            TextBox156.Text = hsCompanyTable(eNumCompanyInfoColumns.eCity)
+            TextBox155.Text = hsCompanyTable(eNumCompanyInfoColumns.eState)
+            TextBox154.Text = hsCompanyTable(eNumCompanyInfoColumns.eZip)
 
             Dim _hsPreparerInformation As New Hashtable
             RetrievePreparerInformation(_hsPreparerInformation)
@@ -223,7 +223,7 @@ Partial Friend Class PR_943_25
             ' A setup flag decides whether the firm name comes from the company record or the
             ' preparer record.
             If g_blnDefaultUseCompanyPreparerInformationForSigner_Setup Then
-                TextBox41.Text = hsCompanyTable(CurrentCompanyType.Company_TaxReturnPreparerFirmName)
+                TextBox41.Text = hsCompanyTable(eNumCompanyInfoColumns.eSignerTitle)
             Else
                 TextBox41.Text = _hsPreparerInformation(PreparerInfoType.Preparer_FirmName)
             End If

@@ -32,7 +32,7 @@ Partial Class PR_943_25
         Dim Index As Integer
 
         Try
-            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, arrWagesToTax, arrWagesToEIC, arrWagesToSSTax, arrWagesToMedTax, arrWagesToAddHiMedTax, 2, True)
+            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, arrWagesToTax, arrWagesToEIC, arrWagesToSSTax, arrWagesToMedTax, arrWagesToAddHiMedTax, 2, True)
             dblTaxToSS = 0
             dblTotal = 0
 

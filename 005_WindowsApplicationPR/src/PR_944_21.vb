@@ -17,7 +17,7 @@ Partial Class PR_944_21
             'Retrieve General Infomation
             hashGeneralInfo = New Hashtable
             RetrieveCompanyInfomation(hashGeneralInfo)
-            strTemp = hashGeneralInfo.Item(TaxInformationHashIndex.EmployerID)
+            strTemp = hashGeneralInfo.Item(eNumCompanyInfoColumns.eFederalID)
             If Len(strTemp) <> 0 Then
                 strTemp = Trim(strTemp)
                 strTemp = Replace(strTemp, "-", "")
@@ -27,23 +27,23 @@ Partial Class PR_944_21
                     myTextBoxArray1(i).Text = strTemp.Chars(i).ToString
                 Next
             End If
-            TextBox2.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Name1)
-            TextBox3.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Street)
-            TextBox4.Text = hashGeneralInfo.Item(TaxInformationHashIndex.State)
-            TextBox5.Text = hashGeneralInfo.Item(TaxInformationHashIndex.City)
-            TextBox6.Text = hashGeneralInfo.Item(TaxInformationHashIndex.ZipCode)
-            TextBox7.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Name2)
-            TextBox29.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Name1)
-            TextBox30.Text = hashGeneralInfo.Item(TaxInformationHashIndex.EmployerID)
-            TextBox76.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Name1)
-            TextBox75.Text = hashGeneralInfo.Item(TaxInformationHashIndex.EmployerID)
-            TextBox160.Text = hashGeneralInfo.Item(TaxInformationHashIndex.EmployerID)
-            TextBox159.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Name1)
-            TextBox158.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Street)
-            TextBox157.Text = hashGeneralInfo.Item(TaxInformationHashIndex.State)
-            TextBox156.Text = hashGeneralInfo.Item(TaxInformationHashIndex.City)
-            TextBox155.Text = hashGeneralInfo.Item(TaxInformationHashIndex.ZipCode)
-            TextBox154.Text = hashGeneralInfo.Item(TaxInformationHashIndex.Name2)
+            TextBox2.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eBusinessName)
+            TextBox3.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eAddress1)
+            TextBox4.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eState)
+            TextBox5.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eCity)
+            TextBox6.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eZip)
+            TextBox7.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eOwnerName)
+            TextBox29.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eBusinessName)
+            TextBox30.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eFederalID)
+            TextBox76.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eBusinessName)
+            TextBox75.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eFederalID)
+            TextBox160.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eFederalID)
+            TextBox159.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eBusinessName)
+            TextBox158.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eAddress1)
+            TextBox157.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eState)
+            TextBox156.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eCity)
+            TextBox155.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eZip)
+            TextBox154.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eOwnerName)
 
             'Retrieve Preparer Infomation
             hashPreparer = New Hashtable
@@ -61,9 +61,9 @@ Partial Class PR_944_21
             ' record, depending on this setting.
             If g_blnDefaultUseCompanyPreparerInformationForSigner_Setup = True Then
                 'signer is prepare company
-                TextBox39.Text = hashGeneralInfo.Item(TaxInformationHashIndex.ContracterName)
-                TextBox40.Text = hashGeneralInfo.Item(TaxInformationHashIndex.ContracterEmail)
-                TextBox41.Text = hashGeneralInfo.Item(TaxInformationHashIndex.ContracterPhone)
+                TextBox39.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eSignerName)
+                TextBox40.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eSignerTitle)
+                TextBox41.Text = hashGeneralInfo.Item(eNumCompanyInfoColumns.eSignerPhome)
 
             Else
                 'signer is prepare people
@@ -160,7 +160,7 @@ Partial Class PR_944_21
         Dim decFWT As Decimal
 
         Try
-            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, pvMonthly, pvTips, pvSSWages, pvMedWages, pvTemp, 0, True)
+            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, pvMonthly, pvTips, pvSSWages, pvMedWages, pvTemp, 0, True)
 
             tempSS = 0.0
             pvDay = 0.0

@@ -183,7 +183,7 @@ Partial Class PR_944_25
         Dim intDay As Integer
 
         Try
-            Call GetTaxLiabilityForEmployee(datFirstDay,
+            Call NewGetTaxLiabilityForEmployee(datFirstDay,
                                                datLastDay,
                                                curFWT,
                                                curFWTOT,

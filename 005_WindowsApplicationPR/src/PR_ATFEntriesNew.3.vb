@@ -10,7 +10,7 @@ Partial Class PR_ATFEntriesNew
         ' to the grids again.
         If blnFlagDeductionInfo = True Then
             Try
-                Dim DB As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+                Dim DB As New MyDatabaseContext(g_strConnectionString)
                 ' Tracking is off because this context only reads; it cannot submit changes.
                 DB.ObjectTrackingEnabled = False
 

@@ -7,7 +7,7 @@ Partial Friend Class PR_ATFEntriesNew
 
     Private Function SaveCheck() As Boolean
         Dim bFunctionResult As Boolean = False
-        Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         Dim idPrMainEntry As Long
 
         ' The id is taken before the Try, so a failure here is not caught by the handler below.

@@ -396,11 +396,11 @@ Partial Class PR_ActivitiesForm
             Else
                 ' Appending "" turns a Nothing EmpID into an empty string for the message.
                 Dim strText As String = MyEmployee.EmpID & ""
-                AMEMessageBoxShow(MSGCode.Info_CannotDeleteData, "Employee " & strText & " has history of Check Register and cannot be deleted.")
+                AMEMessageBoxShow(0, "Employee " & strText & " has history of Check Register and cannot be deleted.")
             End If
 
         Catch ex As Exception
-            AMEMessageBoxShow(MSGCode.Info_CannotDeleteData, ex.Message)
+            AMEMessageBoxShow(0, ex.Message)
         Finally
             EmployeeRetrieveInfomation()
         End Try

@@ -139,23 +139,23 @@ Friend Class PR_CustomReport
     ''' </summary>
     Private Function ValidateEntries() As Boolean
         If Not IsDate(Me.c1DateEdit1.Text) Then
-            AMEMessageBoxShow(eMSG.INVALID_PAY_BEGIN_DATE, "Invalid period begin date. Please re-enter.")
+            AMEMessageBoxShow(0, "Invalid period begin date. Please re-enter.")
             Return False
         End If
 
         If Not IsDate(Me.C1DateEdit2.Text) Then
-            AMEMessageBoxShow(eMSG.INVALID_PAY_END_DATE, "Invalid period end date. Please re-enter.")
+            AMEMessageBoxShow(0, "Invalid period end date. Please re-enter.")
             Return False
         End If
 
         If Not CheckExpiryDate(Me.c1DateEdit1.Text) Then
-            AMEMessageBoxShow(eMSG.INVALID_CHECK_DATE, "Invalid format date. " & _
+            AMEMessageBoxShow(0, "Invalid format date. " & _
                               "Format date MUST be (MM/DD/YYYY).")
             Return False
         End If
 
         If Not CheckExpiryDate(Me.C1DateEdit2.Text) Then
-            AMEMessageBoxShow(eMSG.INVALID_CHECK_DATE, "Invalid format date. " & _
+            AMEMessageBoxShow(0, "Invalid format date. " & _
                                "Format date MUST be (MM/DD/YYYY).")
             Return False
         End If

@@ -7,7 +7,7 @@ Friend Class PR_CustomSettings
     ''' Callers set _Update and the g_Custom* fields before the form loads. In update mode, both
     ''' setting strings must be non-Nothing because they are split on load.
     ''' </summary>
-    Public g_ReportStatus As DORVOLIO_Status = DORVOLIO_Status._Add   'Add
+    Public g_ReportStatus As AME_Status = AME_Status._Add   'Add
     Public g_CustomReportID As String = Nothing
     Public g_CustomReportName As String = Nothing
     Public g_CustomReportOrientation As String = Nothing
@@ -26,7 +26,7 @@ Friend Class PR_CustomSettings
         Preparer_FlexGridInformation()
 
         'Check Status
-        If g_ReportStatus = DORVOLIO_Status._Update Then
+        If g_ReportStatus = AME_Status._Update Then
             'Call Retrieve Custom Report Settings
             RetrieveCustomReportSettings()
         End If
@@ -116,7 +116,7 @@ Friend Class PR_CustomSettings
             ' report ID is passed.
             If File.Exists(strCustomFile) = True Then
                 'Add/Edit the information
-                If g_ReportStatus = DORVOLIO_Status._Add Then 'Add Mode
+                If g_ReportStatus = AME_Status._Add Then 'Add Mode
                     'Call Add Module
                     AddNewCustomReport(g_CustomReportID, strReportName, strReportOrientation, strEmployeeSetting, strBodySetting)
                 Else

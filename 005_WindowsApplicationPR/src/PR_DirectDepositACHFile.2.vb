@@ -33,7 +33,7 @@ Partial Class PR_DirectDepositACHFile
 
     Private Sub FillInEmployeesTable()
         Try
-            Dim MyDatabaseContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim MyDatabaseContext As New MyDatabaseContext(g_strConnectionString)
 
             ' Tracking must be turned off before the first query on this context, or LINQ to SQL
             ' throws.

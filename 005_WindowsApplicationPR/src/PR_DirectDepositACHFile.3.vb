@@ -132,7 +132,7 @@ Partial Class PR_DirectDepositACHFile
 
         Try
 
-            Using db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
                 Dim results = db.Main_BusinessInfo
                 Dim qryBusinessInfo = (From b In results
                                        Where b.Id = 1).FirstOrDefault

@@ -11,7 +11,7 @@ Partial Class PR_DirectDepositACHFile
         Try
             Dim vlngCounter As Integer
             Dim vstrEmpID As String
-            Dim dbContext As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim dbContext As New MyDatabaseContext(g_strConnectionString)
             Dim vstrType As String = String.Empty
             Dim vstrSecurity As New WELSANOR.MainSecurityManager
             Dim vDAD_SAC, vDAD_CHA As Object
@@ -181,7 +181,7 @@ Partial Class PR_DirectDepositACHFile
         Catch ex As Exception
             ' An exception stops the remaining employees. Lines already appended and totals
             ' already updated stay as they are.
-            DORVOLIOMessageBoxShow(0, ex.Message)
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 End Class

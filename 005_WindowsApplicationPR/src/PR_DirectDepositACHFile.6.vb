@@ -39,7 +39,7 @@ Partial Class PR_DirectDepositACHFile
     Private Function GetLatsPayrollDate() As Date
         Dim dteResult As Date = Now
         Try
-            Using MyPayroll As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Using MyPayroll As New MyDatabaseContext(g_strConnectionString)
                 ' The query only reads, so change tracking is turned off.
                 MyPayroll.ObjectTrackingEnabled = False
                 Dim ResultMaxPayroll = ( _

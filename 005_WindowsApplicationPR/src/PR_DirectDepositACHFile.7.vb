@@ -142,7 +142,7 @@ Partial Class PR_DirectDepositACHFile
         Catch ex As Exception
             ' Any failure, including the query, ends the loop with a message, and rows already
             ' added stay in the grid.
-            AMEMessageBoxShow(MsgType.Err, ex.Message)
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 

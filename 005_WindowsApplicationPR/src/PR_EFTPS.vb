@@ -19,7 +19,7 @@ Friend Class PR_EFTPS
 
     Private Sub CompanyRetrieveInfomation()
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' Read-only query. Any error is swallowed and the fields stay empty.
             db.ObjectTrackingEnabled = False
             Dim c = (From t In db.Main_BusinessInfo Where t.Id = 1).FirstOrDefault
@@ -55,10 +55,10 @@ Friend Class PR_EFTPS
 
     Private Sub UpdateBusinessInfo()
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' First throws when no row has Id 1. The catch shows the message and ActOk_Click still
             ' opens the report.
-            Dim c As WindowsApplication_PR.Main_BusinessInfo = (From t In db.Main_BusinessInfo Where t.Id = 1).First
+            Dim c As Main_BusinessInfo = (From t In db.Main_BusinessInfo Where t.Id = 1).First
             If Not c Is Nothing Then
                 With c
                     ' Only the PIN and phone are saved back. The federal ID and the state ID are

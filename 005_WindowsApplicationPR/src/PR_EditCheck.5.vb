@@ -8,28 +8,28 @@ Partial Class PR_EditCheck
     ''' </summary>
     Private Function ValidateEntries() As Boolean
         If String.IsNullOrEmpty(ComboBox2.Text) Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo1, "Please enter Year")
+            AMEMessageBoxShow(0, "Please enter Year")
             Return False
         ElseIf String.IsNullOrEmpty(C1FlexGrid6(0, 1)) Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo2, "Please Select Check Date")
+            AMEMessageBoxShow(0, "Please Select Check Date")
             Return False
         ElseIf Not IsDate(C1DateEdit1.Text) Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo4, "Invalid Check Date")
+            AMEMessageBoxShow(0, "Invalid Check Date")
             Return False
         ElseIf Not CheckExpiryDate(C1DateEdit1.Text) Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo20, "")
+            AMEMessageBoxShow(0, "")
             Return False
         ElseIf Not IsDate(C1DateEdit2.Text) Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo5, "Invalid Work start date")
+            AMEMessageBoxShow(0, "Invalid Work start date")
             Return False
         ElseIf Not IsDate(C1DateEdit3.Text) Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo6, "Invalid Work end date")
+            AMEMessageBoxShow(0, "Invalid Work end date")
             Return False
         ElseIf C1FlexGrid1.Rows.Count < 2 Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo22, "Please enter at least one pay information.")
+            AMEMessageBoxShow(0, "Please enter at least one pay information.")
             Return False
         ElseIf Val(ConvertCurrentToDouble(TextBox2.Text)) < 0 Then
-            AMEMessageBoxShow(EnumMsgNo.MsgNo23, "Net Pay should not be less than 0.")
+            AMEMessageBoxShow(0, "Net Pay should not be less than 0.")
             Return False
         End If
         Return True

@@ -39,7 +39,7 @@ Partial Friend Class PR_Email
     Private Sub RetrieveCheckInfomation()
         Cursor.Current = Cursors.WaitCursor
         Try
-            Dim dbDataContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim dbDataContext As New MyDatabaseContext(g_strConnectionString)
             dbDataContext.ObjectTrackingEnabled = False
             ' The order of properties in this anonymous type fixes the grid columns after binding
             ' (1 Select, 2 Id, 3 Email, 6 EmpID), and ActOk_Click reads them by those indices.
@@ -108,13 +108,13 @@ Partial Friend Class PR_Email
 
     Private Function ValidateEntries() As Boolean
         If String.IsNullOrEmpty(TextBox1.Text) Then
-            ZendeLix(28, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956496))
+            AMEMessageBoxShow(28, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956496))
             Return False
         End If
         ' The sender must be valid here, because MailAddress in SendingEmail throws on a malformed
         ' address.
         If Not GettingValidEmailAddress(TextBox2.Text) Then
-            ZendeLix(29, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956504))
+            AMEMessageBoxShow(29, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956504))
             TextBox2.Focus()
             Return False
         End If

@@ -16,7 +16,7 @@ Partial Class PR_Employee
     Private Sub UpdateEmployeeVacationAndSickInfo(id As String)
         Dim rs As Object
         Try
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             rs = Nothing
             ' rs is declared as Object, so Count, the loop and the property settings below are
             ' late-bound and resolved at run time.
@@ -24,8 +24,8 @@ Partial Class PR_Employee
             ' Both rows are created only when none exist. If just one row is found, the update
             ' branch refreshes that row and no second row is added.
             If rs.Count = 0 Then
-                Dim record_VacationAndSick As WindowsApplication_PR.PR_VacationAndSick
-                record_VacationAndSick = New WindowsApplication_PR.PR_VacationAndSick
+                Dim record_VacationAndSick As PR_VacationAndSick
+                record_VacationAndSick = New PR_VacationAndSick
                 With record_VacationAndSick
                     .EmpID = CType(id, Long)
                     .VacationTime = True
@@ -105,7 +105,7 @@ Partial Class PR_Employee
                 db.PR_VacationAndSick.InsertOnSubmit(record_VacationAndSick)
 
                 ' |||||||||||||||||||||sick time |||||||||||||||||||||||||||||||||
-                record_VacationAndSick = New WindowsApplication_PR.PR_VacationAndSick
+                record_VacationAndSick = New PR_VacationAndSick
                 record_VacationAndSick.EmpID = CType(id, Long)
                 record_VacationAndSick.VacationTime = False
                 rs = record_VacationAndSick

@@ -91,7 +91,7 @@ Friend Class PR_EmployerAnnualSUIReport
         Try
             Dim intEmpID As Long = 0
 
-            Dim myDatabaseContext As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim myDatabaseContext As New MyDatabaseContext(g_strConnectionString)
             ' The queries only read, so change tracking is turned off.
             myDatabaseContext.ObjectTrackingEnabled = False
 

@@ -190,7 +190,7 @@ Partial Class PR_GTNEntries
             Dim blnEmployeeHasCheck As Boolean
             Dim blnProcessOK As Boolean
 
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             ' The query is read-only, so change tracking is off.
             db.ObjectTrackingEnabled = False
 

@@ -44,7 +44,7 @@ Partial Friend Class PR_GTNEntries
             l_int_No = C1FlexGrid6(0, 1)
             l_bln_ExistSaved = False
 
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             l_str_IdDescription = String.Empty
             l_dbl_ID_PayrollPreDeduction = String.Empty
             l_dbl_CalculatedAmount = 0

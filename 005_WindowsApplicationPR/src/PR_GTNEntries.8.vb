@@ -16,7 +16,7 @@ Partial Class PR_GTNEntries
     Private Sub CalculateSubWagesForPreTaxDed(ByRef arrWages As Decimal())
         Try
 
-            Dim _Db As New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim _Db As New MyDatabaseContext(Utility.g_strConnectionString)
             ' The context is only read here, so change tracking is turned off.
             _Db.ObjectTrackingEnabled = False
             Dim strDedDescription As String

@@ -281,23 +281,23 @@ Class PR_ListEntries
     ''' </summary>
     Private Function ValidateEntries() As Boolean
         If IsDate(c1DateEdit1.Text) = False Then
-            AMEMessageBoxShow(MSG_NUMBER.MSG07, "Enter Valid From Check Date")
+            AMEMessageBoxShow(0, "Enter Valid From Check Date")
             Return False
         End If
 
         If IsDate(C1DateEdit2.Text) = False Then
-            AMEMessageBoxShow(MSG_NUMBER.MSG08, "Enter Valid To Check Date")
+            AMEMessageBoxShow(0, "Enter Valid To Check Date")
             Return False
         End If
         If CheckExpiryDate(c1DateEdit1.Text) = False Then
-            AMEMessageBoxShow(MSG_NUMBER.MSG20, "Entries Date")
+            AMEMessageBoxShow(0, "Entries Date")
             Return False
 
         End If
 
 
         If CheckExpiryDate(C1DateEdit2.Text) = False Then
-            AMEMessageBoxShow(MSG_NUMBER.MSG20, "Entries Date")
+            AMEMessageBoxShow(0, "Entries Date")
             Return False
         End If
 

@@ -79,7 +79,7 @@ Friend Class PR_LocalReport
             ' from scratch.
             C1FlexGrid1.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
             C1FlexGrid1.Rows.Count = 1
-            Dim L_myDatabase As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString) ' Windows Form Data Context
+            Dim L_myDatabase As New MyDatabaseContext(g_strConnectionString) ' Windows Form Data Context
             ' Queries here are read-only, so change tracking is turned off.
             L_myDatabase.ObjectTrackingEnabled = False
 
@@ -98,15 +98,15 @@ Friend Class PR_LocalReport
             Dim L_LinQ_addresslist = (From p In L_myDatabase.Main_AddressInfo).ToList()
             Dim L_LinQ_EMP = (From p In L_myDatabase.PR_EmployeeInfo).ToList()
 
-            Dim L_LinQ_CheckRegister_List As New List(Of WindowsApplication_PR.Main_CheckRegister)
-            Dim L_PayInfo_List As New List(Of WindowsApplication_PR.PR_PayInformation)
-            Dim L_DeductInfo_List As New List(Of WindowsApplication_PR.PR_DeductionInformation)
-            Dim L_ADdress_List As New List(Of WindowsApplication_PR.Main_AddressInfo)
-            Dim L_Employee_List As New List(Of WindowsApplication_PR.PR_EmployeeInfo)
+            Dim L_LinQ_CheckRegister_List As New List(Of Main_CheckRegister)
+            Dim L_PayInfo_List As New List(Of PR_PayInformation)
+            Dim L_DeductInfo_List As New List(Of PR_DeductionInformation)
+            Dim L_ADdress_List As New List(Of Main_AddressInfo)
+            Dim L_Employee_List As New List(Of PR_EmployeeInfo)
             Dim L_LinQ_BasicPayType = (From p In L_myDatabase.PR_PayType).ToList()
             Dim L_LinQ_BasicDecutionList = (From p In L_myDatabase.PR_PreTaxDeduction).ToList()
-            Dim L_BasicPayTypeList As New List(Of WindowsApplication_PR.PR_PayType)
-            Dim L_BasicPreTaxDeductionList As New List(Of WindowsApplication_PR.PR_PreTaxDeduction)
+            Dim L_BasicPayTypeList As New List(Of PR_PayType)
+            Dim L_BasicPreTaxDeductionList As New List(Of PR_PreTaxDeduction)
 
             '///////////////////////////////////////////////////////////////////////////////////
             Dim L_objManager As New WELSANOR.MainSecurityManager

@@ -326,7 +326,7 @@ Partial Class PR_NTGEntries
                 'check if memo text start w/ IMPORT 
                 If InStr(TextBox2.Text, rm.GetString("Msg384")) = 1 Then 'IMPORT
                     'err msg
-                    ZendeLix(23, rm.GetString("Msg385")) 'to save this data to a new employee, remove the word IMPORT from the memo
+                    AMEMessageBoxShow(23, rm.GetString("Msg385")) 'to save this data to a new employee, remove the word IMPORT from the memo
                     Exit Sub
                 End If
 

@@ -9,7 +9,7 @@ Partial Class PR_NTGEntries
     ''' SubmitChanges call. Returns True only when every row was queued.
     ''' </summary>
     Private Function SaveCheck() As Boolean
-        Dim dbc As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim dbc As New MyDatabaseContext(g_strConnectionString)
         Dim rc As New Main_CheckRegister
         Dim int_id As Long
         Dim bln_pass As Boolean = False

@@ -170,14 +170,14 @@ Partial Class PR_NTGEntries
 
             Dim BoxW4Step2 As Boolean = False
 
-            Dim defaultDataContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim defaultDataContext As New MyDatabaseContext(g_strConnectionString)
             ' The query only reads, so change tracking is turned off.
             defaultDataContext.ObjectTrackingEnabled = False
-            Dim queryEmployeeInfo As Table(Of WindowsApplication_PR.PR_EmployeeInfo) = defaultDataContext.PR_EmployeeInfo
+            Dim queryEmployeeInfo As Table(Of PR_EmployeeInfo) = defaultDataContext.PR_EmployeeInfo
 
             ' First throws when no employee matches. The Catch below turns that into a False
             ' return.
-            Dim employeeInfoData As WindowsApplication_PR.PR_EmployeeInfo = (From employeeInfo In queryEmployeeInfo
+            Dim employeeInfoData As PR_EmployeeInfo = (From employeeInfo In queryEmployeeInfo
                                                   Where employeeInfo.Id = varExempt).First
 
 

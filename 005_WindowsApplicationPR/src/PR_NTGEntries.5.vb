@@ -56,7 +56,7 @@ Partial Class PR_NTGEntries
             'Get the total work hrs except for sick, off, holiday
             deHrs = CalculateTotalHours_wo_Sick_Vacation_Holiday()
 
-            Dim db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             db.ObjectTrackingEnabled = False
             ' First throws when no employee matches, so an unknown Id ends in the Catch and
             ' returns a gross of 0.

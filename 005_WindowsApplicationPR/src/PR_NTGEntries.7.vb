@@ -167,9 +167,9 @@ Partial Friend Class PR_NTGEntries
                 Dim strSetupDesc As String
 
                 strSetupDesc = String.Empty
-                Using MyDB = New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+                Using MyDB = New MyDatabaseContext(g_strConnectionString)
                     strSetupDesc = CType(C1FlexGrid2.Item(sender.GetRowIndex(), 0), String)
-                    setupInformation = (From pd As Global.WindowsApplication_PR.WindowsApplication_PR.PR_PreTaxDeduction In MyDB.PR_PreTaxDeduction
+                    setupInformation = (From pd As PR_PreTaxDeduction In MyDB.PR_PreTaxDeduction
                                         Where pd.IdDescription = strSetupDesc).FirstOrDefault
                     If Not setupInformation Is Nothing Then
                         C1FlexGrid2.Item(sender.GetRowIndex(), 2) = setupInformation.Frequency

@@ -268,7 +268,7 @@ Friend Class PR_PostToGL
                 Dim md As DataTable = GetDataTable(AME_Table._GL_Ledger)
                 Dim mdd As DataTable = GetDataTable(AME_Table._GL_LedgerDetails)
 
-                Using db As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+                Using db As New MyDatabaseContext(g_strConnectionString)
                     Dim objMain As New Main_PostToGL()
 
                     objMain.LedgerTypeEntries = 2
@@ -318,7 +318,7 @@ Friend Class PR_PostToGL
 #End Region
 #Region "Update Post Flag for Payroll"
     Private Sub UpdatePostFlag_Payroll(datDate1 As Date, datDate2 As Date, lngPostID As Long)
-        Using dbPayroll As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Using dbPayroll As New MyDatabaseContext(g_strConnectionString)
             'pay tax
             If Me.CheckBox1.Checked = True Then
                 ' With tax deposits the begin date itself is included (>=). Without them, rows on

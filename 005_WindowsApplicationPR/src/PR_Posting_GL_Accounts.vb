@@ -216,7 +216,7 @@ Friend Class PR_Posting_GL_Accounts
 
         Try
 
-            Dim dbPRdatabaseContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim dbPRdatabaseContext As New MyDatabaseContext(g_strConnectionString)
 
             Dim nDepartmentID As Long
             nDepartmentID = 1
@@ -251,7 +251,7 @@ Friend Class PR_Posting_GL_Accounts
 
                             If bIsValid Then
 
-                                Dim objPR_ResAccountInfo As New WindowsApplication_PR.PR_ResAccountInfo
+                                Dim objPR_ResAccountInfo As New PR_ResAccountInfo
 
                                 With objPR_ResAccountInfo
 

@@ -41,10 +41,10 @@ Class PR_QuickEntry
 
     Private Sub RetrieveEmployeesInfomation()
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-        Dim db As WindowsApplication_PR.MyDatabaseContext
+        Dim db As MyDatabaseContext
         ' Any exception while querying or binding is dropped without a message.
         Try
-            db = New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            db = New MyDatabaseContext(g_strConnectionString)
             ' The rows are only read, so change tracking is not needed.
             db.ObjectTrackingEnabled = False
             ' The edit handlers use column numbers that follow this field order: 1 Id, 2 EmpID, 3

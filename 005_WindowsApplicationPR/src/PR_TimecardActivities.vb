@@ -61,7 +61,7 @@ Partial Class PR_TimecardActivities
             ' Recalculation stays off while cells are filled, so the stored hours are shown as
             ' saved.
             m_blnCalculate = False
-            Dim db As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
             db.ObjectTrackingEnabled = False
             Dim query = From t In db.PR_TimeCard Join td In db.PR_TimeCardDetails _
                         On t.Id Equals td.PostID Where t.Id = g_EntriesID _
@@ -200,12 +200,12 @@ Partial Class PR_TimecardActivities
         Dim blnSuccessfullyPost As Boolean = False
         Dim m_PostStatus As Integer = 0
 
-        Dim db As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
 
         Try
 
             Dim intRowCounter As Integer
-            Dim newLine As Global.WindowsApplication_PR.WindowsApplication_PR.PR_TimeCardDetails
+            Dim newLine As PR_TimeCardDetails
 
             m_blnCalculate = False
 
@@ -218,7 +218,7 @@ Partial Class PR_TimecardActivities
             For intRowCounter = 1 To C1FlexGrid2.Rows.Count - 1
                 ' Rows whose total in column 8 is zero or blank are not saved.
                 If Me.C1FlexGrid2(intRowCounter, 8) > 0 Then
-                    newLine = New Global.WindowsApplication_PR.WindowsApplication_PR.PR_TimeCardDetails
+                    newLine = New PR_TimeCardDetails
                     newLine.PostID = g_EntriesID
                     With newLine
                         ' Each time text is joined to the row's short date and parsed in the
@@ -291,12 +291,12 @@ Partial Class PR_TimecardActivities
         ' Stripping through the short date string keeps only the date part of today.
         Dim dtRecordDate As Date = CDate(Date.Today().ToShortDateString())
         Dim intRowCounter As Integer = 0
-        Dim db As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         Try
             m_blnCalculate = False
 
             ' Insert Time Card to PR_TimeCard Table
-            Dim newMaster As New Global.WindowsApplication_PR.WindowsApplication_PR.PR_TimeCard
+            Dim newMaster As New PR_TimeCard
             With newMaster
                 .Id = newID
                 .CreateDate = dtRecordDate
@@ -316,7 +316,7 @@ Partial Class PR_TimecardActivities
                 ' As in the update, only rows with a positive total in column 8 are inserted.
                 If Me.C1FlexGrid2(intRowCounter, 8) > 0 Then
                     ' Insert Time Card Details to PR_TimeCardDetails Table
-                    Dim newLine As New Global.WindowsApplication_PR.WindowsApplication_PR.PR_TimeCardDetails
+                    Dim newLine As New PR_TimeCardDetails
                     newLine.PostID = newID
                     With newLine
                         .DateTimeCard = CDate(CDate(Me.C1FlexGrid2(intRowCounter, 1)).ToShortDateString())

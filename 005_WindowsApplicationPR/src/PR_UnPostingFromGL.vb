@@ -172,7 +172,7 @@ Partial Class PR_UnPostingFromGL
                 pr_Context.ExecuteCommand("UPDATE dbo.Main_APPosting SET UnPostGL = 1 WHERE PostToGLId = {0}", CLng(strID))
             End Using
         Catch ex As Exception
-            Module_MSG.ZendeLix(0, ex.Message)
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 End Class

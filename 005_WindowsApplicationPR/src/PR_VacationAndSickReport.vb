@@ -98,7 +98,7 @@ Friend Class PR_VacationAndSickReport
 
     Private Function ValidateEntries() As Boolean
         If IsDate(c1DateEdit1.Text) = False Then
-            AMEMessageBoxShow(enumMessageBoxTypeEnum.INFORMATION, "Check report date!")
+            AMEMessageBoxShow(0, "Check report date!")
             Return False
         End If
         Return True

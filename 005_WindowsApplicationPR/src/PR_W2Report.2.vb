@@ -55,7 +55,7 @@ Partial Class PR_W2Report
             C1PdfDocument1.Save(pdfFile)
             Call StartAndWaitProcess(pdfFile)
         Catch ex As Exception
-            MsgBox(Message &
+            MsgBox("Message" &
                   ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
             ' Runs after a failed save or open too, so the PDF is not left in the company folder.

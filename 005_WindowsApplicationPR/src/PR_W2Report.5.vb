@@ -116,7 +116,7 @@ Partial Class PR_W2Report
             StringFormat1.LineAlignment = StringAlignment.Center
             StringFormat1.Alignment = StringAlignment.Near
 
-            Dim db9 As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db9 As New MyDatabaseContext(g_strConnectionString)
 
             rectF1 = New RectangleF(x, y, 1000.0F, 25.0F)
 

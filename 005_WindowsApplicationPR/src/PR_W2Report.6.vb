@@ -29,7 +29,7 @@ Partial Class PR_W2Report
         Try
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
-            Dim Db = New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim Db = New MyDatabaseContext(Utility.g_strConnectionString)
             rect.X = Me.x
             rect.Y = Me.y
             rect.Width = 1000
@@ -76,7 +76,7 @@ Partial Class PR_W2Report
         Try
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
-            Dim Db = New WindowsApplication_PR.MyDatabaseContext(Utility.g_strConnectionString)
+            Dim Db = New MyDatabaseContext(Utility.g_strConnectionString)
             rect.X = Me.x
             rect.Y = Me.y
             rect.Width = 1000

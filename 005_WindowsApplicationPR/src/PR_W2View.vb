@@ -26,10 +26,10 @@ Friend Class PR_W2View
         Try
             ' A new data context is created for each save, so only this record's changes are
             ' submitted.
-            Dim _DBDataContext As New WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim _DBDataContext As New MyDatabaseContext(g_strConnectionString)
             ' Looks up the record whose Id equals m_W2FormID. No match leaves the record untouched
             ' and the dialog still closes.
-            Dim _W2Information As WindowsApplication_PR.PR_W2Information = (From _Table In _DBDataContext.PR_W2Information Where _Table.Id.Equals(m_W2FormID) Select _Table).FirstOrDefault
+            Dim _W2Information As PR_W2Information = (From _Table In _DBDataContext.PR_W2Information Where _Table.Id.Equals(m_W2FormID) Select _Table).FirstOrDefault
 
             If Not _W2Information Is Nothing Then
                 _W2Information.FieldVoid = chkVoid.Checked

@@ -29,7 +29,7 @@ Partial Class PR_W2View_26
 
     Private Sub UpdateInfo()
         Try
-            Dim db As New Global.WindowsApplication_PR.WindowsApplication_PR.MyDatabaseContext(g_strConnectionString)
+            Dim db As New MyDatabaseContext(g_strConnectionString)
 
             Dim PR_W2 = (From a In db.PR_W2Information
       Where a.Id = m_W2FormID

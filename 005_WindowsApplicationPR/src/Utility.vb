@@ -86,4 +86,18 @@ Module Utility
 
     Friend g_1099MiscID As String
 
+    Friend Const g_intOne As Integer = 1
+    Friend Const g_intTwo As Integer = 2
+    ' Font names and a report font look-up whose texts are not known: each holds or returns its key.
+    Friend Const FontName As String = "FontName"
+    Friend Const g_ConfigMSGFONT As String = "g_ConfigMSGFONT"
+    Friend Function C1Font_StringFormat_Get(ByVal key As Integer) As String
+        Return key.ToString
+    End Function
+    Friend Enum StateCode
+        _CA
+    End Enum
+    Friend Function GetStateCodes(ByVal code As StateCode) As String
+        Return code.ToString.TrimStart("_"c)
+    End Function
 End Module

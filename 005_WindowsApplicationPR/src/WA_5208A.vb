@@ -32,8 +32,8 @@ Friend Class WA_5208A
         Call RetrieveCompanyInfomation(aCompanyInfo)
         ' Tab characters are removed from the company name and both state IDs before they are
         ' shown or printed.
-        TextBox2.Text = aCompanyInfo(AME_CompanyInfo._CompanyName).ToString.Replace(AME_Constants.g_cTab, "")
-        TextBox5.Text = aCompanyInfo(AME_CompanyInfo._BusinessAddress)
+        TextBox2.Text = aCompanyInfo(eNumCompanyInfoColumns.eBusinessName).ToString.Replace(AME_Constants.g_cTab, "")
+        TextBox5.Text = aCompanyInfo(eNumCompanyInfoColumns.eAddress1)
 
         TextBox3.Text = GetStateID(g_strState, PR_StateIDType._SWTID).Replace(AME_Constants.g_cTab, "")
         TextBox6.Text = GetStateID(g_strState, PR_StateIDType._SUIID).Replace(AME_Constants.g_cTab, "")
@@ -41,8 +41,8 @@ Friend Class WA_5208A
         Dim aPreparedInfo As New Hashtable
         Call RetrievePreparerInformation(aPreparedInfo)
 
-        TextBox7.Text = aPreparedInfo(AME_CompanyInfo._CompanyContactPerson)
-        TextBox8.Text = aPreparedInfo(AME_CompanyInfo._CompanyPhone)
+        TextBox7.Text = aPreparedInfo(0)
+        TextBox8.Text = aPreparedInfo(3)
 
         ' The preparation date is always today's date, not a date in the quarter.
         TextBox12.Text = Format(Now, "MM/dd/yyyy")

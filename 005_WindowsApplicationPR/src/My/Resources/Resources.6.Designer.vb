@@ -3,7 +3,7 @@ Option Explicit On
 
 Namespace My.Resources
 
-    Partial Friend Module Resources
+    Partial Public Module Resources
 
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
