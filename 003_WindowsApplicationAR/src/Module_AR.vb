@@ -892,11 +892,10 @@ Module Module_AR
         Dim strTaxable = String.Empty
         If Not IsNothing(list) Then
             For Each item As Object In list
-                desc = String.Format("{0}", item.Description)
+                desc = String.Format("{0:0.00}", item.UnitPrice)
                 strTaxable = IIf(item.Taxable, "Yes", "No")
                 ' Keys here are database Ids, not positions. Each row holds SalesItemID,
-                ' Description, Description again, and "Yes" or "No" for Taxable, separated by
-                ' tabs.
+                ' Description, UnitPrice and "Yes" or "No" for Taxable, separated by tabs.
                 map.Insert(item.Id, item.SalesItemID.ToString() & vbTab & item.Description & ControlChars.Tab & desc & ControlChars.Tab & strTaxable)
             Next
         End If
@@ -909,7 +908,7 @@ Module Module_AR
     ''' <param name="cmbBox"></param>
     ''' <param name="CustomerID"></param>
     Friend Sub CreateSecondLocationList(
-                                        ByRef cmbBox,
+                                        ByRef cmbBox As Object,
                                         CustomerID As Long)
         Dim db As New MyDatabaseContext(g_strConnectionString)
         db.ObjectTrackingEnabled = False

@@ -203,5 +203,56 @@ Namespace My.Resources
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Microsoft Sans Serif.
+        '''</summary>
+        Friend ReadOnly Property FontName() As String
+            Get
+                Return ResourceManager.GetString("FontName", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Microsoft Sans Serif.
+        '''</summary>
+        Friend ReadOnly Property FontName_DPU() As String
+            Get
+                Return ResourceManager.GetString("FontName_DPU", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to $#,##0.00;-$#,##0.00;$0.00.
+        '''</summary>
+        Friend ReadOnly Property FORMAT_CURRENCY_ZERO() As String
+            Get
+                Return ResourceManager.GetString("FORMAT_CURRENCY_ZERO", resourceCulture)
+            End Get
+        End Property
+    End Module
+
+    '''<summary>
+    '''  The font entries of the resources under the name the report dialogs use.
+    '''</summary>
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module Resource
+        Friend ReadOnly Property FontName() As String
+            Get
+                Return Resources.FontName
+            End Get
+        End Property
+    End Module
+
+    '''<summary>
+    '''  The format entries of the resources under the name the customer lists use.
+    '''</summary>
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module Resource_PowerUser
+        Friend ReadOnly Property FORMAT_CURRENCY_ZERO() As String
+            Get
+                Return Resources.FORMAT_CURRENCY_ZERO
+            End Get
+        End Property
     End Module
 End Namespace
