@@ -112,27 +112,27 @@ Partial Module Module_1099
     }
 
     ''' <summary>
-    ''' This list has 17 entries and ends with an empty string. It has no separate "Tel:" label,
-    ''' unlike list1099_Adjust.
+    ''' The 17 form types, the keys stored in Main_1099.Type1099. Their order is the order of the
+    ''' 1096 screens' type buttons.
     ''' </summary>
     Friend list1099_2020 As Object = New List(Of String) From {
-        "Account No:",
-        "Address:",
-        "Address Line 1:",
-        "Address Line 2:",
-        "City:",
-        "Email:",
-        "Fax:",
-        "Primary Federal ID Number:",
-        "Name 1:",
-        "Name 2:",
-        "Phone Number:",
-        "State:",
-        "Zip Code:",
-        "Signature name of title:",
-        "(DF only, if necessary) Designated Filer information is required if reporting 1099-NEC Nonemployee Compensation.",
-        "Will you be transmitting 25 or more Nonemployee Compensation statements Electronically?",
-        ""
+        "1098",
+        "1098-E",
+        "1098-T",
+        "1099-A",
+        "1099-B",
+        "1099-C",
+        "1099-DIV",
+        "1099-INT",
+        "1099-K",
+        "1099-MISC",
+        "1099-NEC",
+        "1099-OID",
+        "1099-PATR",
+        "1099-Q",
+        "1099-R",
+        "1099-S",
+        "1099-SA"
     }
 
     Friend list1099_2016 As Object = New List(Of String) From {
@@ -178,97 +178,89 @@ Partial Module Module_1099
 
 
     Friend listBox1098 As Object = New List(Of String) From {
-    "1098",
-    "1098-E"
+    "Field1",
+    "Field6"
 }
 
 
     Friend listBox1098_E As Object = New List(Of String) From {
-    "Loans"
+    "1"
 }
 
     Friend listBox1098_T As Object = New List(Of String) From {
-    "Qualified Tuition and Related Expenses",
-    "Refunds",
-    "Scholarships or Grants",
-    "Adjustments",
-    "Adjustments for prior years"
+    "1",
+    "2",
+    "3",
+    "4",
+    "5",
+    "10"
 }
 
 
     Friend listBox1099_A As Object = New List(Of String) From {
-    "Productive Paid",
-    "Abandonment Secured by Property"
+    "A",
+    "B"
 }
 
 
     ''' <summary>
-    ''' Each caption starts with its box number, so the box number and the caption text change
-    ''' together.
+    ''' The boxes of each form type are those whose amount the form's entry screen reads (GetBoxAmount).
     ''' </summary>
     Friend listBox1099_B As Object = New List(Of String) From {
-    "1a: Date of Sale or Exchange",
-    "1b: CUSIP Number",
-    "1d: Descrption",
-    "1e: Proceeds",
-    "2: Noncovered Securities",
-    "4: Federal Income Tax Withheld",
-    "5: Loss Not Allowed",
-    "6: Accrued Market Discount",
-    "7: Wash Sale Loss Disallowed"
+    "1D",
+    "1E",
+    "1G",
+    "1",
+    "2",
+    "3",
+    "4",
+    "5",
+    "6"
 }
 
     Friend listBox1099_C As Object = New List(Of String) From {
-    "Date of lender or Borrower aqcuisition",
-    "Amount of debt discharged",
-    "Fair market value"
+    "2",
+    "3",
+    "7"
 }
 
 
     Friend listBox1099_Q As Object = New List(Of String) From {
-    "Distribution Amount",
-    "Earnings Amount",
-    "Refund Amount"
+    "F",
+    "G",
+    "H"
 }
 
 
-    ''' <summary>
-    ''' This list has 15 entries, and the last four are empty strings.
-    ''' </summary>
     Friend listBox1099_DIV As Object = New List(Of String) From {
-    "Total Ordinary Dividends",
-    "Qualified Dividends",
-    "Capital Gain Distributions",
-    "Federal Income Tax Withheld",
-    "Foreign Tax Withheld",
-    "Foreign Country/U.S. Possession",
-    "Exempt Interest Dividends",
-    "Specified Private Activity Bond Interest Dividends",
-    "The Gross Proceeds Paid to an Attorney",
-    "Fatca",
-    "Investment Expense",
-    "",
-    "",
-    "",
-    ""
+    "1A",
+    "1B",
+    "2A",
+    "2B",
+    "2E",
+    "2F",
+    "3",
+    "4",
+    "5",
+    "6",
+    "7",
+    "9",
+    "10",
+    "12"
 }
 
-    ''' <summary>
-    ''' These captions match listBox1099_INT_14, except that the last two boxes are numbered 7 and 8
-    ''' and there is an extra empty entry at the end.
-    ''' </summary>
     Friend listBox1099_INT_15 As Object = New List(Of String) From {
-    "State/PayerÔÇÖs Federal ID Number",
-    "Account Number",
-    "1: Interest Income",
-    "2: Early Withdrawal Penalty",
-    "3: Interest on U.S. Savings",
-    "4: Federal Income Tax Withheld",
-    "5: Investment Expense",
-    "6: Foreign Tax Paid",
-    "7: Foreign Country/U.S. Possession",
-    "8: Tax-Exempt Interest",
-    ""
+    "1",
+    "2",
+    "3",
+    "4",
+    "5",
+    "6",
+    "8",
+    "9",
+    "10",
+    "11",
+    "13"
 }
 
 
@@ -287,80 +279,78 @@ Partial Module Module_1099
 
 
     Friend listBox1099_MISC As Object = New List(Of String) From {
-    "State/PayerÔÇÖs Federal ID Number",
-    "Payer's name, street address, city, state, ZIP code, and telephone number",
-    "Rents",
-    "Royalties",
-    "Other Income",
-    "Federal Income Tax Withheld",
-    "Fishing boat proceeds",
-    "Medical and Health Care Payments",
-    "",
-    ""
+    "1",
+    "2",
+    "3",
+    "5",
+    "6",
+    "8",
+    "9",
+    "10",
+    "14"
 }
 
 
     Friend listBox1099_OID As Object = New List(Of String) From {
-    "State/PayerÔÇÖs Federal ID Number",
-    "OID information",
-    "Original issue discount",
-    "Other periodic interest",
-    "Early withdrawal penalty",
-    "Federal income tax withheld",
-    "U.S. Treasury obligations",
-    "U.S. Savings Bond information"
+    "1A",
+    "2",
+    "3",
+    "4",
+    "5",
+    "6",
+    "8",
+    "9",
+    "10"
 }
 
 
     Friend listBox1099_NEC As Object = New List(Of String) From {
-    "Include Negative Amounts in Totals"
+    "1",
+    "3",
+    "4"
 }
 
 
     Friend listBox1099_NEC_25 As Object = New List(Of String) From {
-    "Submit 1096 electronically",
-    "Print both Copy A and 1096 for the IRS"
+    "1",
+    "2",
+    "3"
 }
 
 
     Friend listBox1099_PATR As Object = New List(Of String) From {
-    "Patronage dividends",
-    "Nonpatronage distributions",
-    "Per-unit retain allocations",
-    "Redemption of nonqualified per-unit retain allocations",
-    "Federal income tax withheld",
-    "Redemption of nonqualified notices",
-    "AMT (line 13)",
-    "Qualified payroll (line 14)",
-    "Qualified production (line 15)",
-    ""
+    "A",
+    "B",
+    "C",
+    "D"
 }
 
 
     Friend listBox1099_R As Object = New List(Of String) From {
-    "Gross distribution",
-    "Taxable amounts",
-    "Capital gain (included in taxable amount)",
-    "Federal Income Tax Withheld",
-    "Employee contributions to Roth designate account",
-    "Net unrealized appreciation in employer's securities",
-    "Other income",
-    "Distribution code(s)",
-    "State tax withheld"
+    "1",
+    "2A",
+    "3",
+    "4",
+    "5",
+    "6",
+    "8",
+    "9B",
+    "10"
 }
 
     Friend listBox1099_S As Object = New List(Of String) From {
-    "State/Payer's State no. - State income tax withheld"
+    "1",
+    "2"
 }
 
     Friend listBox1099_SA As Object = New List(Of String) From {
-    "Gross Distribution",
-    "Earnings on excess contribution",
-    "Distribution Code"
+    "1",
+    "2",
+    "4"
 }
 
     Friend listBox1099_K As Object = New List(Of String) From {
-    "Payment Card/Third Party Network (PSE)"
+    "1A"
 }
 
 End Module

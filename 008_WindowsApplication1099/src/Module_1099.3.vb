@@ -248,10 +248,10 @@ Partial Module Module_1099
 
         If Not _query Is Nothing Then
             cmbBox.DataSource = _query.AsQueryable
-            ' The list shows VendorID, and SelectedValue returns VendorName. Nothing here catches
-            ' errors, so a database failure reaches the caller.
+            ' The list shows VendorID, and SelectedValue returns it too, as the screens look the
+            ' vendor up by it. Nothing here catches errors, so a database failure reaches the caller.
             cmbBox.DisplayMember = "ID"
-            cmbBox.ValueMember = "Description"
+            cmbBox.ValueMember = "ID"
 
         End If
 

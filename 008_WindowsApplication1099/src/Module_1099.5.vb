@@ -30,162 +30,89 @@ Partial Module Module_1099
         For Each DT In qeData
             Select Case DT.Type1099
 
-                Case "DIV"
-                    ' Only the R and S forms pass the label through UCase. Here "1a" does not
-                    ' match "1A".
+                Case "1099-DIV"
+                    Select Case strBoxNumber
+                        Case "1A" : strValue = DT.Field2
+                        Case "1B" : strValue = DT.Field3
+                        Case "2A" : strValue = DT.Field4
+                        Case "2B" : strValue = DT.Field5
+                        Case "2E" : strValue = DT.Field6
+                        Case "2F" : strValue = DT.Field7
+                        Case "3" : strValue = DT.Field8
+                        Case "4" : strValue = DT.Field9
+                        Case "5" : strValue = DT.Field10
+                        Case "6" : strValue = DT.Field11
+                        Case "7" : strValue = DT.Field13
+                        Case "9" : strValue = DT.Field14
+                        Case "10" : strValue = DT.Field15
+                        Case "12" : strValue = DT.Field16
+                    End Select
+
+                Case "1099-INT"
+                    Select Case strBoxNumber
+                        Case "1" : strValue = DT.Field3
+                        Case "2" : strValue = DT.Field4
+                        Case "3" : strValue = DT.Field5
+                        Case "4" : strValue = DT.Field6
+                        Case "5" : strValue = DT.Field7
+                        Case "6" : strValue = DT.Field8
+                        Case "8" : strValue = DT.Field10
+                        Case "9" : strValue = DT.Field11
+                        Case "10" : strValue = DT.Field12
+                        Case "11" : strValue = DT.Field13
+                        Case "13" : strValue = DT.Field14
+                    End Select
+
+                Case "1099-MISC"
+                    Select Case strBoxNumber
+                        Case "1" : strValue = DT.Field2
+                        Case "2" : strValue = DT.Field3
+                        Case "3" : strValue = DT.Field4
+                        Case "4" : strValue = DT.Field5
+                        Case "5" : strValue = DT.Field6
+                        Case "6" : strValue = DT.Field7
+                        Case "8" : strValue = DT.Field9
+                        Case "9" : strValue = DT.Field10
+                        Case "10" : strValue = DT.Field11
+                        Case "14" : strValue = DT.Field14
+                    End Select
+
+                Case "1099-NEC"
+                    Select Case strBoxNumber
+                        Case "1" : strValue = DT.Field2
+                        Case "2" : strValue = DT.Field4
+                        Case "3" : strValue = DT.Field3
+                    End Select
+
+                Case "1099-OID"
                     Select Case strBoxNumber
                         Case "1A" : strValue = DT.Field1
-                        Case "1B" : strValue = DT.Field2
-                        Case "2A" : strValue = DT.Field3
+                        Case "2" : strValue = DT.Field2
+                        Case "3" : strValue = DT.Field3
+                        Case "4" : strValue = DT.Field4
+                        Case "5" : strValue = DT.Field5
+                        Case "6" : strValue = DT.Field6
+                        Case "8" : strValue = DT.Field10
+                        Case "9" : strValue = DT.Field11
+                        Case "10" : strValue = DT.Field20
                     End Select
 
-                Case "INT"
-
-                    Select Case strBoxNumber
+                Case "1099-R"
+                    Select Case UCase(strBoxNumber)
                         Case "1" : strValue = DT.Field1
-                        Case "3" : strValue = DT.Field2
-                        Case "8" : strValue = DT.Field4
-                        Case "6" : strValue = DT.Field5
-                        Case "12" : strValue = DT.Field6
-                        Case "15B" : strValue = DT.Field10
+                        Case "2A" : strValue = DT.Field2
+                        Case "3" : strValue = DT.Field5
+                        Case "4" : strValue = DT.Field6
+                        Case "5" : strValue = DT.Field7
+                        Case "6" : strValue = DT.Field8
+                        Case "8" : strValue = DT.Field11
+                        Case "9B" : strValue = DT.Field14
+                        Case "10" : strValue = DT.Field27
                     End Select
 
-                Case "MISC"
-
-                    Select Case strBoxNumber
-                        Case "1"
-                            strValue = DT.Field2
-
-                        Case "4"
-                            strValue = DT.Field4
-
-                        Case "6"
-                            strValue = DT.Field6
-
-                        Case "5"
-                            strValue = DT.Field9
-
-                        Case "8"
-                            strValue = DT.Field11
-
-                        Case "18"
-                            strValue = DT.Field12
-
-                        Case "13"
-                            strValue = DT.Field13
-
-                        Case "14"
-                            strValue = DT.Field14
-
-                        Case "15"
-                            strValue = DT.Field15
-
-                        Case "16"
-                            strValue = DT.Field16
-
-                        Case "17"
-                            strValue = DT.Field17
-
-                    End Select
-
-                Case "NEC"
-
-                    Select Case strBoxNumber
-                        Case "7"
-                            strValue = DT.Field2
-
-                        Case "1"
-                            strValue = DT.Field4
-
-                    End Select
-
-                Case "OID"
-
-                    Select Case strBoxNumber
-
-                        Case "1" ' Interest Income
-                            strValue = DT.Field2
-
-                        Case "3" ' EE Savings Bond Interest
-                            strValue = DT.Field3
-
-                        Case "11" ' OID on Treasury Obligations
-                            strValue = DT.Field11
-
-                    End Select
-
-                Case "R"
-
-                    ' UCase lets "2a" or "9b" match the upper-case labels.
+                Case "1099-S"
                     Select Case UCase(strBoxNumber)
-
-                        Case "1" ' Gross Distribution
-                            strValue = DT.Field2
-
-                        Case "2A" ' Taxable Distribution
-                            strValue = DT.Field3
-
-                        Case "4" ' Federal Income Tax Withheld
-                            strValue = DT.Field4
-
-                        Case "7" ' Distribution Code
-                            strValue = DT.Field5
-
-                        Case "8" ' Other Distributed Code
-                            strValue = DT.Field6
-
-                        Case "9A" ' Percent of total distribution
-                            strValue = DT.Field7
-
-                        Case "9B" ' Total Employee Contributions
-                            strValue = DT.Field8
-
-                        Case "10" ' Ameount of the distribution allocable to post 1996
-                            strValue = DT.Field9
-
-                        Case "11" ' 1st year of designated Roth
-                            strValue = DT.Field10
-
-                        Case "12" ' Fatca filing requirement
-                            strValue = DT.Field11
-
-                        Case "14" ' State Tax Withheld
-                            strValue = DT.Field13
-
-                        Case "15" ' State/Payer's State no
-                            strValue = DT.Field14
-
-                        Case "16" ' State Distribution
-                            strValue = DT.Field14
-
-                        Case "17" ' Local Tax Withheld
-                            strValue = DT.Field14
-
-                        Case "18" ' Name of Locality
-                            strValue = DT.Field14
-
-                        ' Unlisted labels leave the value at "0".
-                        Case Else
-
-                    End Select
-
-                Case "S"
-
-                    Select Case UCase(strBoxNumber)
-                        Case "1" ' Shareholder Sales price
-                            strValue = DT.Field2
-
-                        Case "2" ' Federal Income Tax Withheld
-                            strValue = DT.Field3
-
-                        Case "4" ' State Tax Withheld
-                            strValue = DT.Field4
-
-                        Case "5" ' State ID Number
-                            strValue = DT.Field5
-
-                        Case Else
-
+                        Case "1" : strValue = DT.Field2
                     End Select
 
             End Select

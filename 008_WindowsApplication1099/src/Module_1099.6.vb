@@ -76,35 +76,35 @@ Partial Module Module_1099
                     cmbBoxNumber.Items.Add(myItem)
                 Next
 
-            Case "1098_E"
+            Case "1098-E"
                 For Each myItem In listBox1098_E
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1098_T"
+            Case "1098-T"
                 For Each myItem In listBox1098_T
                     cmbBoxNumber.Items.Add(myItem)
                 Next
-            Case "1099_A"
+            Case "1099-A"
                 For Each myItem In listBox1099_A
                     cmbBoxNumber.Items.Add(myItem)
                 Next
 
-            Case "1099_B"
+            Case "1099-B"
                 For Each myItem In listBox1099_B
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1099_C"
+            Case "1099-C"
                 For Each myItem In listBox1099_C
                     cmbBoxNumber.Items.Add(myItem)
                 Next
 
-            Case "1099_DIV"
+            Case "1099-DIV"
                 For Each myItem In listBox1099_DIV
                     cmbBoxNumber.Items.Add(myItem)
                 Next
-            Case "1099_NEC"
+            Case "1099-NEC"
                 ' Tax years from 2025 on get listBox1099_NEC_25. Every earlier year gets
                 ' listBox1099_NEC.
                 If g_strYear > 2024 Then
@@ -117,49 +117,49 @@ Partial Module Module_1099
                     Next
                 End If
 
-            Case "1099_OID"
+            Case "1099-OID"
                 For Each myItem In listBox1099_OID
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1099_INT"
+            Case "1099-INT"
                 For Each myItem In listBox1099_INT_15
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1099_K"
+            Case "1099-K"
                 For Each myItem In listBox1099_K
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
 
-            Case "1099_MISC"
+            Case "1099-MISC"
                 For Each myItem In listBox1099_MISC
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1099_PATR"
+            Case "1099-PATR"
                 For Each myItem In listBox1099_PATR
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
 
-            Case "1099_Q"
+            Case "1099-Q"
                 For Each myItem In listBox1099_Q
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1099_R"
+            Case "1099-R"
                 For Each myItem In listBox1099_R
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1099_S"
+            Case "1099-S"
                 For Each myItem In listBox1099_S
                     cmbBoxNumber.Items.Add(myItem)
 
                 Next
-            Case "1099_SA"
+            Case "1099-SA"
                 For Each myItem In listBox1099_SA
                     cmbBoxNumber.Items.Add(myItem)
                 Next

@@ -43,84 +43,143 @@ Partial Module Module_1099
 
             With NewRecord
                 ' Field numbers follow each form's own layout, not the box number. For example,
-                ' DIV box 5 goes to Field4 and G box 16 to Field12. Each box writes one Field, and
-                ' only some boxes also set TotalAmount or FederalAmount.
+                ' DIV box 5 goes to Field10 and G box 16 to Field12, as each form's entry screen stores them.
+                ' Each box writes one Field, and only some boxes also set TotalAmount or FederalAmount.
                 Select Case str1099Form
-                    Case "MISC"
+                    Case "1099-MISC"
                         Select Case strBoxNumber
+                            Case "1"
+                                .Field2 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "2"
+                                .Field3 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
                             Case "3"
-                                .Field1 = strConvertedValue
-                                ' TotalAmount is read back from the rounded text so it matches the
-                                ' stored Field to the cent.
+                                .Field4 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "5"
+                                .Field6 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "6"
+                                .Field7 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "8"
+                                .Field9 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "9"
+                                .Field10 = strConvertedValue
                                 .TotalAmount = CDec(strConvertedValue)
                             Case "10"
-                                .Field6 = strConvertedValue
+                                .Field11 = strConvertedValue
                                 .TotalAmount = CDec(strConvertedValue)
                             Case "14"
-                                .Field3 = strConvertedValue
-                        End Select
-                    Case "NEC"
-                        Select Case strBoxNumber
-                            Case "1"
-                                .Field1 = strConvertedValue
+                                .Field14 = strConvertedValue
                                 .TotalAmount = CDec(strConvertedValue)
                         End Select
-                    Case "INT"
+                    Case "1099-NEC"
                         Select Case strBoxNumber
                             Case "1"
-                                .Field1 = strConvertedValue
+                                .Field2 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
                             Case "2"
-                                .Field2 = strConvertedValue
-                            Case "4"
                                 .Field4 = strConvertedValue
-                            Case "5"
-                                .Field5 = strConvertedValue
-                            Case "6"
-                                .Field6 = strConvertedValue
-                            Case "10"
-                                .Field10 = strConvertedValue
-                        End Select
-                    Case "DIV"
-                        Select Case strBoxNumber
-                            Case "2A"
-                                .Field1 = strConvertedValue
-                            Case "2B"
-                                .Field2 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
                             Case "3"
                                 .Field3 = strConvertedValue
-                            Case "5"
-                                .Field4 = strConvertedValue
-                            Case "6"
-                                .Field5 = strConvertedValue
-                            Case "7"
-                                .Field6 = strConvertedValue
-                            Case "11"
-                                .Field10 = strConvertedValue
+                                .FederalAmount = CDec(strConvertedValue)
                         End Select
-
-                    Case "B"
+                    Case "1099-INT"
+                        Select Case strBoxNumber
+                            Case "1"
+                                .Field3 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "2"
+                                .Field4 = strConvertedValue
+                            Case "3"
+                                .Field5 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "4"
+                                .Field6 = strConvertedValue
+                                .FederalAmount = CDec(strConvertedValue)
+                            Case "5"
+                                .Field7 = strConvertedValue
+                            Case "6"
+                                .Field8 = strConvertedValue
+                            Case "8"
+                                .Field10 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "9"
+                                .Field11 = strConvertedValue
+                            Case "10"
+                                .Field12 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "11"
+                                .Field13 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "13"
+                                .Field14 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                        End Select
+                    Case "1099-DIV"
                         Select Case strBoxNumber
                             Case "1A"
-                                .Field6 = strConvertedValue
+                                .Field2 = strConvertedValue
                                 .TotalAmount = CDec(strConvertedValue)
                             Case "1B"
+                                .Field3 = strConvertedValue
+                            Case "2A"
+                                .Field4 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "2B"
+                                .Field5 = strConvertedValue
+                            Case "2E"
+                                .Field6 = strConvertedValue
+                            Case "2F"
+                                .Field7 = strConvertedValue
+                            Case "3"
+                                .Field8 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "4"
                                 .Field9 = strConvertedValue
-                            Case "1C"
+                                .FederalAmount = CDec(strConvertedValue)
+                            Case "5"
+                                .Field10 = strConvertedValue
+                            Case "6"
                                 .Field11 = strConvertedValue
+                            Case "7"
+                                .Field13 = strConvertedValue
+                            Case "9"
+                                .Field14 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "10"
+                                .Field15 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "12"
+                                .Field16 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                        End Select
+
+                    Case "1099-B"
+                        Select Case strBoxNumber
                             Case "1D"
+                                .Field6 = strConvertedValue
+                                .TotalAmount = CDec(strConvertedValue)
+                            Case "1E"
+                                .Field9 = strConvertedValue
+                            Case "1G"
+                                .Field11 = strConvertedValue
+                            Case "1"
                                 .Field12 = strConvertedValue
-                                ' Box 1D on form B sets the withholding amount rather than the
-                                ' total.
                                 .FederalAmount = CDec(strConvertedValue)
                             Case "2"
                                 .Field13 = strConvertedValue
-                            Case "4"
+                            Case "3"
                                 .Field14 = strConvertedValue
-                            Case "7"
+                            Case "4"
                                 .Field15 = strConvertedValue
-                            Case "8"
+                            Case "5"
                                 .Field16 = strConvertedValue
-                            Case "12"
+                            Case "6"
                                 .Field17 = strConvertedValue
                                 .TotalAmount = CDec(strConvertedValue)
                         End Select
@@ -250,13 +309,28 @@ Partial Module Module_1099
                             Case "7"
                                 .Field8 = strConvertedValue
                         End Select
-                    Case "R"
+                    Case "1099-R"
                         Select Case strBoxNumber
                             Case "1"
-                                .Field2 = strConvertedValue
+                                .Field1 = strConvertedValue
                                 .TotalAmount = CDec(strConvertedValue)
                             Case "2A"
+                                .Field2 = strConvertedValue
+                            Case "3"
+                                .Field5 = strConvertedValue
+                            Case "4"
+                                .Field6 = strConvertedValue
+                                .FederalAmount = CDec(strConvertedValue)
+                            Case "5"
+                                .Field7 = strConvertedValue
+                            Case "6"
                                 .Field8 = strConvertedValue
+                            Case "8"
+                                .Field11 = strConvertedValue
+                            Case "9B"
+                                .Field14 = strConvertedValue
+                            Case "10"
+                                .Field27 = strConvertedValue
                         End Select
                 End Select
             End With
