@@ -44,6 +44,14 @@ Public Class Main_CheckRegister
 	
 	Private _GLPosted As Global.System.Nullable(Of Boolean)
 	
+	Private _PayTo As String
+	
+	Private _OwnerNames As String
+	
+	Private _Address As String
+	
+	Private _QuantityCode As String
+	
 	Private _PR_DeductionInformation As Global.System.Data.Linq.EntitySet(Of PR_DeductionInformation)
 	
 	Private _PR_PayInformation As Global.System.Data.Linq.EntitySet(Of PR_PayInformation)
@@ -357,6 +365,62 @@ Public Class Main_CheckRegister
 				Me.SendPropertyChanging
 				Me._GLPosted = value
 				Me.SendPropertyChanged("GLPosted")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayTo", DbType:="NVarChar(50)")>  _
+	Public Property PayTo() As String
+		Get
+			Return Me._PayTo
+		End Get
+		Set
+			If (String.Equals(Me._PayTo, value) = false) Then
+				Me.SendPropertyChanging
+				Me._PayTo = value
+				Me.SendPropertyChanged("PayTo")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_OwnerNames", DbType:="NVarChar(50)")>  _
+	Public Property OwnerNames() As String
+		Get
+			Return Me._OwnerNames
+		End Get
+		Set
+			If (String.Equals(Me._OwnerNames, value) = false) Then
+				Me.SendPropertyChanging
+				Me._OwnerNames = value
+				Me.SendPropertyChanged("OwnerNames")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Address", DbType:="NVarChar(100)")>  _
+	Public Property Address() As String
+		Get
+			Return Me._Address
+		End Get
+		Set
+			If (String.Equals(Me._Address, value) = false) Then
+				Me.SendPropertyChanging
+				Me._Address = value
+				Me.SendPropertyChanged("Address")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_QuantityCode", DbType:="NVarChar(20)")>  _
+	Public Property QuantityCode() As String
+		Get
+			Return Me._QuantityCode
+		End Get
+		Set
+			If (String.Equals(Me._QuantityCode, value) = false) Then
+				Me.SendPropertyChanging
+				Me._QuantityCode = value
+				Me.SendPropertyChanged("QuantityCode")
 			End If
 		End Set
 	End Property

@@ -29,6 +29,12 @@ Public Class PR_DeductionInformation
 	
 	Private _AddCode As String
 	
+	Private _DeductionVendor As String
+	
+	Private _DeductionInsurance As String
+	
+	Private _DeductionBank As String
+	
 	Private _Main_CheckRegister As EntityRef(Of Main_CheckRegister)
 	
 	Private _PR_Descriptions As EntityRef(Of PR_Descriptions)
@@ -152,6 +158,54 @@ Public Class PR_DeductionInformation
 				Me.SendPropertyChanging
 				Me._AddCode = value
 				Me.SendPropertyChanged("AddCode")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DeductionVendor", DbType:="NVarChar(50)")>  _
+	Public Property DeductionVendor() As String
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Get
+			Return Me._DeductionVendor
+		End Get
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Set
+			If (String.Equals(Me._DeductionVendor, value) = false) Then
+				Me.SendPropertyChanging
+				Me._DeductionVendor = value
+				Me.SendPropertyChanged("DeductionVendor")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DeductionInsurance", DbType:="NVarChar(50)")>  _
+	Public Property DeductionInsurance() As String
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Get
+			Return Me._DeductionInsurance
+		End Get
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Set
+			If (String.Equals(Me._DeductionInsurance, value) = false) Then
+				Me.SendPropertyChanging
+				Me._DeductionInsurance = value
+				Me.SendPropertyChanged("DeductionInsurance")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DeductionBank", DbType:="NVarChar(50)")>  _
+	Public Property DeductionBank() As String
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Get
+			Return Me._DeductionBank
+		End Get
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Set
+			If (String.Equals(Me._DeductionBank, value) = false) Then
+				Me.SendPropertyChanging
+				Me._DeductionBank = value
+				Me.SendPropertyChanged("DeductionBank")
 			End If
 		End Set
 	End Property

@@ -68,6 +68,10 @@ Partial Public Class PR_PayInformation
     
     Private _PTFlagInfo As Nullable(Of Integer)
     
+    Private _Pay09Retroactive As Nullable(Of Decimal)
+    
+    Private _Pay15MedicalPaid As Nullable(Of Decimal)
+    
     ''' <summary>
     ''' EntityRef is a structure, so these fields are usable without being assigned in the
     ''' constructor. An unloaded or unset reference returns Nothing from Entity.
@@ -188,6 +192,14 @@ Partial Public Class PR_PayInformation
     Partial Private Sub OnPTFlagInfoChanging(ByVal value As Nullable(Of Integer))
     End Sub
     Partial Private Sub OnPTFlagInfoChanged()
+    End Sub
+    Partial Private Sub OnPay09RetroactiveChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay09RetroactiveChanged()
+    End Sub
+    Partial Private Sub OnPay15MedicalPaidChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay15MedicalPaidChanged()
     End Sub
     #End Region
     
@@ -647,6 +659,38 @@ Partial Public Class PR_PayInformation
                 Me._PTFlagInfo = value
                 Me.SendPropertyChanged("PTFlagInfo")
                 Me.OnPTFlagInfoChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay09Retroactive", DbType:="Decimal(18,2)")>  _
+    Public Property Pay09Retroactive() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay09Retroactive
+        End Get
+        Set
+            If (Me._Pay09Retroactive.Equals(value) = false) Then
+                Me.OnPay09RetroactiveChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay09Retroactive = value
+                Me.SendPropertyChanged("Pay09Retroactive")
+                Me.OnPay09RetroactiveChanged
+            End If
+        End Set
+    End Property
+    
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay15MedicalPaid", DbType:="Decimal(18,2)")>  _
+    Public Property Pay15MedicalPaid() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay15MedicalPaid
+        End Get
+        Set
+            If (Me._Pay15MedicalPaid.Equals(value) = false) Then
+                Me.OnPay15MedicalPaidChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay15MedicalPaid = value
+                Me.SendPropertyChanged("Pay15MedicalPaid")
+                Me.OnPay15MedicalPaidChanged
             End If
         End Set
     End Property

@@ -106,6 +106,62 @@ Public Class PR_W2Information
 	
 	Private _Field14b_2Code As String
 	
+	Private _goz_1_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_2a_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_2b_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_2c_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12a_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12b_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12c_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12d_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12f_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12g_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12h_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12j_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12K_Amount As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_14_Amount1 As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_14_Amount2 As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_14_Amount3 As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_14_Amount4 As Global.System.Nullable(Of Decimal)
+	
+	Private _goz_12f_Code As String
+	
+	Private _goz_12g_Code As String
+	
+	Private _goz_12h_Code As String
+	
+	Private _goz_12j_Code As String
+	
+	Private _goz_13p_ST_3b As String
+	
+	Private _goz_13r_3b As String
+	
+	Private _goz_13s_3b As String
+	
+	Private _goz_13t_3b As String
+	
+	Private _goz_205 As Boolean
+	
+	Private _goz_401k As Boolean
+	
+	Private _goz_457 As Boolean
+	
 	Private _PR_EmployeeInfo As Global.System.Data.Linq.EntityRef(Of PR_EmployeeInfo)
 	
 	Public Event PropertyChanging As Global.System.ComponentModel.PropertyChangingEventHandler Implements Global.System.ComponentModel.INotifyPropertyChanging.PropertyChanging
@@ -984,6 +1040,485 @@ Public Class PR_W2Information
 				Me.SendPropertyChanging
 				Me._Field14b_2Code = value
 				Me.SendPropertyChanged("Field14b_2Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_1_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_1_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_1_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_1_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_1_Amount = value
+				Me.SendPropertyChanged("goz_1_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_2a_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_2a_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_2a_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_2a_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_2a_Amount = value
+				Me.SendPropertyChanged("goz_2a_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_2b_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_2b_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_2b_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_2b_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_2b_Amount = value
+				Me.SendPropertyChanged("goz_2b_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_2c_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_2c_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_2c_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_2c_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_2c_Amount = value
+				Me.SendPropertyChanged("goz_2c_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12a_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12a_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12a_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12a_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12a_Amount = value
+				Me.SendPropertyChanged("goz_12a_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12b_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12b_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12b_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12b_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12b_Amount = value
+				Me.SendPropertyChanged("goz_12b_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12c_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12c_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12c_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12c_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12c_Amount = value
+				Me.SendPropertyChanged("goz_12c_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12d_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12d_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12d_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12d_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12d_Amount = value
+				Me.SendPropertyChanged("goz_12d_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12f_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12f_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12f_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12f_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12f_Amount = value
+				Me.SendPropertyChanged("goz_12f_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12g_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12g_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12g_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12g_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12g_Amount = value
+				Me.SendPropertyChanged("goz_12g_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12h_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12h_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12h_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12h_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12h_Amount = value
+				Me.SendPropertyChanged("goz_12h_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12j_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12j_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12j_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12j_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12j_Amount = value
+				Me.SendPropertyChanged("goz_12j_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12K_Amount", DbType:="Decimal(18,2)")>  _
+	Public Property goz_12K_Amount() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_12K_Amount
+		End Get		
+		Set
+			
+			If (Me._goz_12K_Amount.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12K_Amount = value
+				Me.SendPropertyChanged("goz_12K_Amount")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_14_Amount1", DbType:="Decimal(18,2)")>  _
+	Public Property goz_14_Amount1() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_14_Amount1
+		End Get		
+		Set
+			
+			If (Me._goz_14_Amount1.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_14_Amount1 = value
+				Me.SendPropertyChanged("goz_14_Amount1")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_14_Amount2", DbType:="Decimal(18,2)")>  _
+	Public Property goz_14_Amount2() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_14_Amount2
+		End Get		
+		Set
+			
+			If (Me._goz_14_Amount2.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_14_Amount2 = value
+				Me.SendPropertyChanged("goz_14_Amount2")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_14_Amount3", DbType:="Decimal(18,2)")>  _
+	Public Property goz_14_Amount3() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_14_Amount3
+		End Get		
+		Set
+			
+			If (Me._goz_14_Amount3.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_14_Amount3 = value
+				Me.SendPropertyChanged("goz_14_Amount3")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_14_Amount4", DbType:="Decimal(18,2)")>  _
+	Public Property goz_14_Amount4() As Global.System.Nullable(Of Decimal)
+		Get
+			Return Me._goz_14_Amount4
+		End Get		
+		Set
+			
+			If (Me._goz_14_Amount4.Equals(value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_14_Amount4 = value
+				Me.SendPropertyChanged("goz_14_Amount4")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12f_Code", DbType:="NVarChar(2)")>  _
+	Public Property goz_12f_Code() As String
+		Get
+			Return Me._goz_12f_Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_12f_Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12f_Code = value
+				Me.SendPropertyChanged("goz_12f_Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12g_Code", DbType:="NVarChar(2)")>  _
+	Public Property goz_12g_Code() As String
+		Get
+			Return Me._goz_12g_Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_12g_Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12g_Code = value
+				Me.SendPropertyChanged("goz_12g_Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12h_Code", DbType:="NVarChar(2)")>  _
+	Public Property goz_12h_Code() As String
+		Get
+			Return Me._goz_12h_Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_12h_Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12h_Code = value
+				Me.SendPropertyChanged("goz_12h_Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_12j_Code", DbType:="NVarChar(2)")>  _
+	Public Property goz_12j_Code() As String
+		Get
+			Return Me._goz_12j_Code
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_12j_Code, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_12j_Code = value
+				Me.SendPropertyChanged("goz_12j_Code")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_13p_ST_3b", DbType:="NVarChar(12)")>  _
+	Public Property goz_13p_ST_3b() As String
+		Get
+			Return Me._goz_13p_ST_3b
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_13p_ST_3b, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_13p_ST_3b = value
+				Me.SendPropertyChanged("goz_13p_ST_3b")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_13r_3b", DbType:="NVarChar(12)")>  _
+	Public Property goz_13r_3b() As String
+		Get
+			Return Me._goz_13r_3b
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_13r_3b, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_13r_3b = value
+				Me.SendPropertyChanged("goz_13r_3b")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_13s_3b", DbType:="NVarChar(12)")>  _
+	Public Property goz_13s_3b() As String
+		Get
+			Return Me._goz_13s_3b
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_13s_3b, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_13s_3b = value
+				Me.SendPropertyChanged("goz_13s_3b")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_13t_3b", DbType:="NVarChar(12)")>  _
+	Public Property goz_13t_3b() As String
+		Get
+			Return Me._goz_13t_3b
+		End Get		
+		Set
+			
+			If (String.Equals(Me._goz_13t_3b, value) = false) Then 
+				Me.SendPropertyChanging
+				Me._goz_13t_3b = value
+				Me.SendPropertyChanged("goz_13t_3b")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_205", DbType:="Bit NOT NULL")>  _
+	Public Property goz_205() As Boolean
+		Get
+			Return Me._goz_205
+		End Get		
+		Set
+			
+			If ((Me._goz_205 = value)  _
+						= false) Then 
+				Me.SendPropertyChanging
+				Me._goz_205 = value
+				Me.SendPropertyChanged("goz_205")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_401k", DbType:="Bit NOT NULL")>  _
+	Public Property goz_401k() As Boolean
+		Get
+			Return Me._goz_401k
+		End Get		
+		Set
+			
+			If ((Me._goz_401k = value)  _
+						= false) Then 
+				Me.SendPropertyChanging
+				Me._goz_401k = value
+				Me.SendPropertyChanged("goz_401k")
+			End If
+			
+		End Set
+		
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_goz_457", DbType:="Bit NOT NULL")>  _
+	Public Property goz_457() As Boolean
+		Get
+			Return Me._goz_457
+		End Get		
+		Set
+			
+			If ((Me._goz_457 = value)  _
+						= false) Then 
+				Me.SendPropertyChanging
+				Me._goz_457 = value
+				Me.SendPropertyChanged("goz_457")
 			End If
 			
 		End Set
