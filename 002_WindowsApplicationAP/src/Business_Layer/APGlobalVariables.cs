@@ -69,8 +69,8 @@ namespace WindowsApplication_AP.Business_Layer
 
             // The folders are built from where AP is installed.
             programPath = getProgramPath();
-            reportPath = programPath + "\\ReportLayouts";
-            coaTemplatePath = programPath + "\\COATemplates";
+            reportPath = programPath + "\\ReportLayouts\\";
+            coaTemplatePath = programPath + "\\COATemplates\\";
 
         } //setPaths
 

@@ -446,10 +446,10 @@ namespace WindowsApplication_AP.Presentation_Layer
                 List<ChartAccountDataTransfer> groupCOASheetLiabilitiesEquity = accounts.FindAll(i2 => i2.type == "HeaderSubGroupContrarivo");
 
                 // Convert group accounts list into group chart of accounts
-                List<GroupChartOfAccounts> gCOASheetList = convertToGroupCOA(groupCOASheetLiabilities);
+                List<GroupChartOfAccounts> gCOASheetList = convertToGroupCOA(accounts);
 
                 // Convert list
-                List<ChartOfAccounts> coaList = convertToCOA(groupCOASheetLiabilitiesEquity);
+                List<ChartOfAccounts> coaList = convertToCOA(uniqueAccounts);
 
                 // Save accounts into DB
                 saveGroupCOAs(gCOASheetList);
