@@ -5,7 +5,6 @@ using System.Drawing;
 using System.IO;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
-using System.Deployment.Application;
 using System.Reflection;
 using System.Data.SqlClient;
 using WindowsApplication_GL.Business_Layer;

@@ -9,7 +9,6 @@ using System.Xml;
 using WindowsApplication_GL.Properties;
 using WindowsApplication_GL;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Business_Layer.GL;
 
 namespace WindowsApplication_GL.Business_Layer
 {

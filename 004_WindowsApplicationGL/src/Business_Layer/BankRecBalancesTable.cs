@@ -4,9 +4,6 @@ using System.Data.SqlServerCe;
 using System.Data.Linq.Mapping;
 
 using System.Data.Linq;
-using WindowsApplication_GL.Business_Layer.GL;
-using WindowsApplication_GL.Business_Layer.AE;
-using WindowsApplication_GL.Business_Layer.AP;
 using System.Data.Common;
 using System.Data.Odbc;
 using System.Data.SqlClient;

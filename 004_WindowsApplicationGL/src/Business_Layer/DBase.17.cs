@@ -322,8 +322,8 @@ namespace WindowsApplication_GL.Business_Layer
                     if (glqre.IdVendor != null)
                         newEntry.idVendor = (long)glqre.IdVendor;
 
-                    // TotalAmount is cast to double and copied as is.
-                    newEntry.totalAmount = (double)glqre.TotalAmount;
+                    // TotalAmount is copied as is; a null column raises an error that the catch reports.
+                    newEntry.totalAmount = (decimal)glqre.TotalAmount;
                     newEntry.vendorItemDesc = glqre.VendorItemDesc;
 
                     listRecurringEntries.Add(newEntry);

@@ -4,8 +4,6 @@ using System.Windows;
 using System.Windows.Forms;
 using System.Drawing.Printing;
 using System.Collections.Generic;
-using WindowsApplication_GL.Reports;
-using WindowsApplication_GL.FormsGeneral;
 using System.Linq;
 using System.Data.SqlServerCe;
 

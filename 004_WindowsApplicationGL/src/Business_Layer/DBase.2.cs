@@ -4,9 +4,6 @@ using System.Data.SqlServerCe;
 using System.Data.Linq;
 using System.Linq;
 using System.Windows.Forms;
-using WindowsApplication_GL.GL_Classes;
-using WindowsApplication_GL.Database;
-using IXVAZA;
 using System.Data;
 
 namespace WindowsApplication_GL.Business_Layer

@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using WindowsApplication_GL.Data_Base_Access;
 using System.Windows.Forms;
 
 namespace WindowsApplication_GL.Business_Layer

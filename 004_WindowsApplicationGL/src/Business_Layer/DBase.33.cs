@@ -14,7 +14,6 @@ using C1.Win.C1Command;
 using C1.Win.C1Ribbon;
 
 using WindowsApplication_GL;
-using WindowsApplication_GL.View_Layer;
 
 namespace WindowsApplication_GL.Business_Layer
 {

@@ -9,9 +9,6 @@ using System.IO;
 using System.Linq;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
-using WindowsApplication_GL.DataOutputDesignerCode.GL;
-using WindowsApplication_GL.DataOutputDesignerCode.GL.Filter;
-using WindowsApplication_GL.DataOutputDesignerCode.GL.ReponseNavigation;
 
 namespace WindowsApplication_GL.Business_Layer
 {

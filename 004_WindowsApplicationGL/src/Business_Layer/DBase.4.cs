@@ -4,9 +4,7 @@ using System.Data.SqlClient;
 using System.Data.OleDb;
 using System.Windows.Forms;
 using System.Linq;
-using WindowsApplication_GL.BL;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Business_Layer.Table;
 
 
 

@@ -6,8 +6,6 @@ using System.Data.SqlServerCe;
 using System.Linq;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
-using WindowsApplication_GL.Reports;
-using BusinessActivitesManagement;
 using System.Linq.Expressions;
 using System.Data.Common;
 

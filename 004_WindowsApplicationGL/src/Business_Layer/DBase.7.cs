@@ -50,7 +50,7 @@ namespace WindowsApplication_GL.Business_Layer
                                         .Select(h => new GLMasterConsolidateTable
                                         {
                                             id = h.master.Id,
-                                            accountNumber = float.Parse(h.coa.AccountNumber.ToString("0.##")),
+                                            accountNumber = float.Parse(h.coa.AccountNumber.Value.ToString("0.##")),
                                             beginningYear = (int)h.master.BeginningYear,
                                             idChartOfAccounts = (long)h.master.IdChartOfAccounts,
                                             idDepartment = h.master.IdDepartment == null ? 0 : (long)h.master.IdDepartment,
@@ -96,7 +96,7 @@ namespace WindowsApplication_GL.Business_Layer
                                         .Select(h => new GLMasterConsolidateTable
                                         {
                                             id = h.master.Id,
-                                            accountNumber = float.Parse(h.coa.AccountNumber.ToString("0.##")),
+                                            accountNumber = float.Parse(h.coa.AccountNumber.Value.ToString("0.##")),
                                             beginningYear = (int)h.master.BeginningYear,
                                             idChartOfAccounts = (long)h.master.IdChartOfAccounts,
                                             idDepartment = h.master.IdDepartment == null ? 0 : (long)h.master.IdDepartment,
@@ -135,75 +135,34 @@ namespace WindowsApplication_GL.Business_Layer
 
         }
 
+        /// <summary>
+        /// The postings of the accounts and dates in options as General Ledger report rows:
+        /// debits positive, credits negative, with the entry's date, check number and
+        /// description.
+        /// </summary>
         public List<ReportData> readGLReport(ReportOptions options)
         {
-            List<ReportData> retVal = null;
-            GLController glController = new GLController();
-           // startDate and endDate must both have values; .Value throws here, outside the try
-           // block, so no message box is shown.
-           List<LedgerTable> ledger = glController.populateLedger(options.startDate.Value, options.endDate.Value);
-            vendors = readMainVendors();
-            depts = readMainDepartments();
-
-            try
+            return readPostings(options).Select(p => new ReportData()
             {
-                dbMyDB = new MyDatabaseContext(strConnString);
-                dbMyDB.Connection.Open();
-                {
-                    // ledger is an in-memory list, so this join and everything after it run in
-                    // memory and pull in all rows of GL_LedgerDetails and GL_ChartOfAccounts, not
-                    // just the ones matching the filter.
-                    retVal = ledger
-                            .Join(
-                                dbMyDB.GL_LedgerDetails,
-                                lHead => lHead.id,
-                                lDet => lDet.IdLedger,
-                                (lHead, lDet) => new { Header = lHead, Detail = lDet })
-                            .Join(
-                                dbMyDB.GL_ChartOfAccounts,
-                                d => d.Detail.IdChartOfAccount,
-                                chart => chart.Id,
-                                (d, chart) => new
-                                {
-                                    Data = d,
-                                    GL_ChartOfAccount = chart
-                                })
-                            .Where(d => d.Data.Header.beginningYear >= options.startYear && d.Data.Header.beginningYear <= options.endYear
-                                    && d.Data.Header.postingDate >= options.startDate && d.Data.Header.postingDate <= options.endDate)
-                            .OrderBy(d => d.Data.Detail.DebitAmount)
-                            .Select(d => new ReportData()
-                            {
-                                bookCode = "GL",
-                                code = d.Data.Detail.IdChartOfAccount.ToString(),
-                                number = accountNumber(float.Parse(d.GL_ChartOfAccount.AccountNumber.ToString())),
-                                tranDate = d.Data.Header.postingDate,
-                                source1 = d.Data.Header.source,
-                                source2 = d.Data.Detail.Remarks,
-                                sourceNumber = d.Data.Header.sourceNumber,
-                                name = d.GL_ChartOfAccount.AccountName,
-                                department = GetIdDept(d.Data.Detail.IdDepartment),
-                                debit = d.Data.Detail.DebitAmount,
-                                credit = d.Data.Detail.CreditAmount,
-                                budget = d.GL_ChartOfAccount.Budget,
-                                depart = getDept(d.Data.Detail.IdDepartment, depts),
-                                
-                            }).ToList();
-                }
-                // This returns inside try; the finally block still closes the connection first.
-                return retVal;
-
-            }
-            catch (Exception e)
-            {
-                MessageBox.Show(e.Message, "readGLReport");
-                // Unlike readGLMasterConsolidate, a failure here returns null, not an empty list.
-                return null;
-            }
-            finally
-            {
-                dbMyDB.Connection.Close();
-            }
-            
+                idLedger = p.idLedger,
+                idVendor = p.idVendor,
+                idDept = p.idDept,
+                idChartOfAccounts = p.idAccount,
+                accountNumber = p.accountNumber,
+                accountNumberStr = accountNumber(p.accountNumber),
+                typeOfAccount = p.accountType.ToString(),
+                consolidateThru = p.consolidateThru,
+                cashFlow = p.cashFlow,
+                dept = getDept(p.idDept),
+                accountName = p.accountName,
+                description = getDescription(p.idVendor, p.description),
+                additionalDescription = p.additionalEntryDesc,
+                entryDate = p.entryDate.HasValue ? p.entryDate.Value.ToShortDateString() : string.Empty,
+                entryDateReal = p.entryDate,
+                checkNumber = p.checkNumber,
+                debit = p.debitAmount,
+                credit = p.creditAmount
+            }).ToList();
         }
     }
 }

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
 using System.Data.Linq;
-using WindowsApplication_GL.Classes;
 
 namespace WindowsApplication_GL.Business_Layer
 {

@@ -11,14 +11,8 @@ namespace WindowsApplication_GL.Business_Layer
     /// message box instead of throwing, and closes the connection in finally. Set strConnString
     /// before calling any method that uses it.
     /// </summary>
-    class DBase
+    partial class DBase
     {
-        /// <summary>
-        /// Each call replaces this shared field, so one instance should not run two reads at the
-        /// same time.
-        /// </summary>
-        MyDatabaseContext dbMyDB;
-        public string strConnString;
 
         /* ################# Start Table GLAssets ################# */
         public List<GLAssetsTable> ReadGLAssetsWithDepts()

@@ -1,6 +1,5 @@
 #region Using
 
-using LinqDatabase;
 using System;
 using System.Data;
 using System.Data.Linq;

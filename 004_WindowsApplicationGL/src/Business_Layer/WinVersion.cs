@@ -2,10 +2,8 @@
 
 namespace WindowsApplication_GL.Business_Layer
 {
-	using static C1.Win.C1FlexGrid.C1FlexGridClearFlags;
 	using System.Windows.Forms;
 	using static System.Windows.Forms.CheckState;
-	using static System.Windows.Forms.AppWinStyle;
 	using System;
 	using System.Data.Linq;
 	using System.Runtime.CompilerServices;

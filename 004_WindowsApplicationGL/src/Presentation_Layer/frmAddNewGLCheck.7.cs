@@ -1,4 +1,5 @@
 using WELSANOR;
+using Environment = System.Environment;
 using C1.Win.C1Command;
 using System;
 using System.Collections.Generic;

@@ -9,7 +9,6 @@ using C1.Win.C1InputPanel;
 using C1.Win.C1List;
 using C1.Win.C1Report;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Common;
 using System.Resources;
 using System.Windows.Forms.VisualStyles;
 
@@ -42,58 +41,6 @@ namespace WindowsApplication_GL.Presentation_Layer
         string selectedValue;
 
         private System.ComponentModel.IContainer components = null;
-        private C1.Win.C1Input.C1Button btnPrintAndSave;
-        private C1.Win.C1Input.C1Button btnClose;
-        private C1.Win.C1Input.C1Button btnSave;
-        private System.Windows.Forms.Label lblDebit;
-        private C1.Win.C1Input.C1CheckBox chkBoxClearedBank;
-        private C1.Win.C1Input.C1DateEdit dateEditInvoiceDate;
-        private C1.Win.C1List.C1Combo cmbVendorCode;
-        private C1.Win.C1Input.C1TextBox txtCheckNumber;
-        private C1.Win.C1Input.C1TextBox txtCheckMemo;
-        private C1.Win.C1Input.C1TextBox txtDescription;
-        private C1.Win.C1Input.C1TextBox txtInvoiceNumber;
-        private C1.Win.C1Input.C1TextBox txtZip;
-        private C1.Win.C1Input.C1TextBox txtLastCheck;
-        private C1.Win.C1Input.C1TextBox txtState;
-        private C1.Win.C1Input.C1TextBox txtCity;
-        private C1.Win.C1Input.C1TextBox txtStreetAddress2;
-        private C1.Win.C1Input.C1TextBox txtStreetAddress1;
-        private C1.Win.C1Input.C1DateEdit dateEditCheckDate;
-        private C1.Win.C1List.C1Combo cmbCheckingAccount;
-        private C1.Win.C1Input.C1Label lblCheckingAccountId;
-        private C1.Win.C1Input.C1Label lblCheckDate;
-        private C1.Win.C1Input.C1Label lblVendorCodeAndName;
-        private C1.Win.C1Input.C1Label lblStreetAddress1;
-        private C1.Win.C1Input.C1Label lblCityStateZip;
-        private C1.Win.C1Input.C1Label lblInvoiceNumber;
-        private C1.Win.C1Input.C1Label lblDescription;
-        private C1.Win.C1Input.C1Label lblCheckMemo;
-        private C1.Win.C1Input.C1Label lblStreetAddress2;
-        private C1.Win.C1Input.C1Label lblLastCheck;
-        private C1.Win.C1InputPanel.C1InputPanel inputPanelAddNewGlEntries;
-        private C1.Win.C1Input.C1Label lblInvoiceDate;
-        private C1.Win.C1Input.C1Label lblCheckNumber;
-        private C1.Win.C1List.C1Combo cmbDept;
-        private C1.Win.C1List.C1Combo cmbDescription;
-        private C1.Win.C1List.C1Combo cmbAccounts;
-        private C1.Win.C1FlexGrid.C1FlexGrid grdDebit;
-        private C1.Win.C1Input.C1TextBox txtDebitTotalAmount;
-        private System.Windows.Forms.Label lblCreditTotalAmount;
-        private C1.Win.C1Command.C1ContextMenu c1ContextMenu1;
-        private C1.Win.C1Command.C1CommandLink c1CommandLink1;
-        private C1.Win.C1Command.C1Command deleteRowFromDebit;
-        private C1.Win.C1Command.C1CommandHolder c1CommandHolder1;
-        private C1.Win.C1List.C1Combo cmbVendorName;
-        private C1.Win.C1List.C1Combo cmbJournal;
-        private System.Windows.Forms.Label lblJournalNumber;
-        private C1.Win.C1Input.C1TextBox txtCreditCardAcctNumber;
-        private System.Windows.Forms.Label lblCreditCardAcctNum;
-        private C1.Win.C1Command.C1Command addRow;
-        private C1.Win.C1Command.C1CommandLink c1CommandLink2;
-        private System.Windows.Forms.Label label1;
-        private C1.Win.C1Input.C1Button btnDebitDelete;
-        private C1.Win.C1Input.C1Button btnDebitAddRow;
 
         public frmAddNewGLCheck()
         {
@@ -235,15 +182,15 @@ namespace WindowsApplication_GL.Presentation_Layer
             lblLastCheck.Visible = false;
             txtLastCheck.Visible = false;
 
-            Ledger ledger = glc.populateLedger(idLedger);
-            MainCheckRegister mainCheckRegister = glc.populateMainCheckRegister(ledger.idMainCheckRegister);
+            LedgerTable ledger = glc.populateLedger(idLedger);
+            MainCheckRegisterTable mainCheckRegister = glc.populateMainCheckRegister(ledger.idMainCheckRegister);
 
             // Assumes the register's checking account is in the loaded list. If it is not, Find
             // returns null and the next line throws.
             MainCheckingAccountsTable mainCheckingAccount = mainCheckingAccounts.Find(delegate (MainCheckingAccountsTable p)
             {
 
-                return p.id == mainCheckRegister.idMainCheckingAccount;
+                return p.id == mainCheckRegister.idCheckingAccount;
 
             });
 

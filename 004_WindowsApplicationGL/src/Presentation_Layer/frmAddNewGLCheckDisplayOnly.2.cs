@@ -9,7 +9,6 @@ using C1.Win.C1Ribbon;
 using C1.Win.C1Input;
 using C1.Win.C1List;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 using WELSANOR;
 
 

@@ -138,7 +138,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     "Código de Suplidor inválido", MessageBoxButtons.YesNo, MessageBoxIcon.Question);
                 if (dialogResult == DialogResult.Yes)
                 {
-                    frmAddNewVendor fsw = new frmAddNewVendor(cmbVendorCode.Text);
+                    frmAddNewMainVendor fsw = new frmAddNewMainVendor(cmbVendorCode.Text);
                     fsw.VisualStyle = VeltaTec.visualStyle;
                     DialogResult dr = fsw.ShowDialog();
                     if (dr == DialogResult.OK)

@@ -7,7 +7,6 @@ using C1.Win.C1List;
 using C1.Win.C1Command;
 using C1.Win.C1Ribbon;
 using C1.C1Pdf;
-using AME_Data_Access_Layer;
 using ErikEJ.SqlCe;
 using System.Data.SqlServerCe;
 

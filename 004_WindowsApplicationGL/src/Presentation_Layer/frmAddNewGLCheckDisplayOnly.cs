@@ -14,109 +14,57 @@ namespace WindowsApplication_GL.Presentation_Layer
 {
     public partial class frmAddNewGLCheckDisplayOnly : C1.Win.C1Ribbon.C1RibbonForm
     {
-        private C1.Win.C1Input.C1Button btnPrintAndSave;
 
-        private C1.Win.C1Input.C1Button btnClose;
 
-        private C1.Win.C1Input.C1Button btnSave;
 
-        private Label lblDebit;
 
-        private C1.Win.C1Input.C1Button btnDebitDelete;
 
-        private C1.Win.C1Input.C1Label lblAccountBalance;
 
-        private C1.Win.C1Input.C1Label lblDollar;
 
-        private C1.Win.C1Input.C1CheckBox chkBoxClearedBank;
 
-        private C1.Win.C1Input.C1DateEdit dateEditInvoiceDate;
 
-        private C1.Win.C1List.C1Combo cmbVendorCode;
 
-        private C1.Win.C1Input.C1TextBox txtCheckNumber;
 
-        private C1.Win.C1Input.C1TextBox txtAccountBalance;
 
-        private C1.Win.C1Input.C1TextBox txtCheckMemo;
 
-        private C1.Win.C1Input.C1TextBox txtDescription;
 
-        private C1.Win.C1Input.C1TextBox txtInvoiceNumber;
 
-        private C1.Win.C1Input.C1TextBox txtReferenceNum;
 
-        private C1.Win.C1Input.C1TextBox txtZip;
 
-        private C1.Win.C1Input.C1TextBox txtLastCheck;
 
-        private C1.Win.C1Input.C1TextBox txtState;
 
-        private C1.Win.C1Input.C1TextBox txtCity;
 
-        private C1.Win.C1Input.C1TextBox txtStreetAddress2;
 
-        private C1.Win.C1Input.C1TextBox txtStreetAddress1;
 
-        private C1.Win.C1Input.C1DateEdit dateEditCheckDate;
 
-        private C1.Win.C1List.C1Combo cmbCheckingAccount;
 
-        private C1.Win.C1Input.C1Label lblCheckingAccountId;
 
-        private C1.Win.C1Input.C1Label lblCheckDate;
 
-        private C1.Win.C1Input.C1Label lblVendorCodeAndName;
 
-        private C1.Win.C1Input.C1Label lblStreetAddress1;
 
-        private C1.Win.C1Input.C1Label lblCityStateZip;
 
-        private C1.Win.C1Input.C1Label lblReference;
 
-        private C1.Win.C1Input.C1Label lblInvoiceNumber;
 
-        private C1.Win.C1Input.C1Label lblDescription;
 
-        private C1.Win.C1Input.C1Label lblCheckMemo;
 
-        private C1.Win.C1Input.C1Label lblStreetAddress2;
 
-        private C1.Win.C1Input.C1Label lblLastCheck;
 
-        private C1.Win.C1InputPanel.C1InputPanel inputPanelAddNewGlEntries;
 
-        private C1.Win.C1Input.C1Label lblInvoiceDate;
 
-        private C1.Win.C1Input.C1Label lblCheckNumber;
 
-        private C1.Win.C1List.C1Combo cmbDept;
 
-        private C1.Win.C1List.C1Combo cmbDescription;
 
-        private C1.Win.C1List.C1Combo cmbAccounts;
 
-        private C1.Win.C1FlexGrid.C1FlexGrid grdDebit;
 
-        private C1.Win.C1Input.C1TextBox txtDebitTotalAmount;
 
-        private Label lblCreditTotalAmount;
 
-        private C1.Win.C1Command.C1ContextMenu c1ContextMenu1;
 
-        private C1.Win.C1Command.C1CommandLink c1CommandLink1;
 
-        private C1.Win.C1Command.C1Command deleteRowFromDebit;
 
-        private C1.Win.C1Command.C1CommandHolder c1CommandHolder1;
 
-        private C1.Win.C1Command.C1ContextMenu c1ContextMenu2;
 
-        private C1.Win.C1Command.C1CommandLink c1CommandLink2;
 
-        private C1.Win.C1Command.C1Command deleteRowFromCredit;
 
-        private C1.Win.C1List.C1Combo cmbVendorName;
 
         private GLController glc;
 
@@ -242,7 +190,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // The ledger and check register are loaded before any field is filled, because later
             // steps read from both. A missing ledger makes the next line throw.
-            LedgersTable ledger = glc.populateLedger(idLedger);
+            LedgerTable ledger = glc.populateLedger(idLedger);
             MainCheckRegisterTable mainCheckRegister = glc.populateMainCheckRegister(ledger.idMainCheckRegister);
 
             // This looks the account up by idMainCheckingAccount, not by a value taken from the

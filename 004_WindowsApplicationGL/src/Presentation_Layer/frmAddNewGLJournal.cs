@@ -35,9 +35,6 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         public frmAddNewGLJournal()
         {
-            // Points the settings at the logged-in company's database before any controller is
-            // created, so every controller call below reads and writes that database.
-            WindowsApplication_GL.Properties.Settings.Default.CompanyDatabase = frmLogin.company_database;
             idJournal = 0;
             InitializeComponent();
         }
@@ -48,7 +45,6 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         public frmAddNewGLJournal(string journalID)
         {
-            WindowsApplication_GL.Properties.Settings.Default.CompanyDatabase = frmLogin.company_database;
             idJournal = 0;
             InitializeComponent();
             initAddEntry(journalID);
@@ -59,7 +55,6 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         public frmAddNewGLJournal(long id)
         {
-            WindowsApplication_GL.Properties.Settings.Default.CompanyDatabase = frmLogin.company_database;
             idJournal = 0;
             // Must be set before the init calls below, which read idJournal, and before OK is
             // clicked, which uses it to choose between insert and update.

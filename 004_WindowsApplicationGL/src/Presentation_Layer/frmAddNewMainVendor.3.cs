@@ -8,10 +8,11 @@ using WindowsApplication_GL.Business_Layer;
 using C1.Win.C1FlexGrid.Util;
 using C1.Win.C1List;
 using WELSANOR;
-using ProtectedStrings = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {
+    using ProtectedStrings = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv;
+
     public partial class frmAddNewMainVendor : C1.Win.C1Ribbon.C1RibbonForm
     {
         /// <summary>

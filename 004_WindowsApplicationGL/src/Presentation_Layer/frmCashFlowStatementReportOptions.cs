@@ -1,4 +1,3 @@
-using DORVOLIO.V2019;
 using C1.Win.C1Input;
 using System;
 using System.Drawing;

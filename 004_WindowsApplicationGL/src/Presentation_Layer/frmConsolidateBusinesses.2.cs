@@ -9,7 +9,6 @@ using System.Data.Odbc;
 using System.Data.Common;
 using WindowsApplication_GL;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Communication_Layer;
 using C1.Win.C1Ribbon;
 using C1.Win.C1Input;
 using C1.Win.C1List;

@@ -4,6 +4,7 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using WELSANOR;
+using Environment = System.Environment;
 using C1.Win.C1Ribbon;
 using C1.Win.C1Input;
 using System.IO;

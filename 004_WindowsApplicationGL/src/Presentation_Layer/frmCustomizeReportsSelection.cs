@@ -8,7 +8,6 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Xml.Serialization;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Access_Layer;
 
 
 

@@ -96,16 +96,5 @@ namespace WindowsApplication_GL.Presentation_Layer
                 grdGLEntriesSortedOrder = 1;
             }
         }
-
-        protected override void Dispose(bool disposing)
-        {
-            // Components are released only on an explicit dispose, not when called from the
-            // finalizer.
-            if (disposing && components != null)
-            {
-                components.Dispose();
-            }
-            base.Dispose(disposing);
-        }
     }
 }

@@ -34,57 +34,6 @@ namespace WindowsApplication_GL.Presentation_Layer
         private Months newMonth = Months.ALL;
         private bool buttonClicked = false;
 
-        private System.ComponentModel.IContainer components = null;
-        private C1Button btnUpdate;
-        private C1Button btnDelete;
-        private C1Button btnClose;
-        private C1Button btnAdd;
-        private C1FlexGrid grdGLEntries;
-        private C1Button btnPrint;
-        private C1Label lblLocationReference;
-        private ComboBox cmbYears;
-        private ComboBox cmbMonths;
-        private C1CheckBox chkBoxRetainDisplay;
-        private C1CheckBox chkBoxSelected;
-        private C1CheckBox chkBoxCheck;
-        private C1CheckBox chkBoxDate;
-        private Label lblSortBy;
-        private C1.Win.C1InputPanel.C1InputPanel inputPanelSortBy;
-        private C1CheckBox chkBoxAllEntries;
-        private Label lblPrintSelection;
-        private C1.Win.C1InputPanel.C1InputPanel inputPanelPrintSelection;
-        private C1Button btnListOptions;
-        private C1Button btnQuickDebit;
-        private C1Button btnQuickCredit;
-        private Label lblSelectTime;
-        private C1Button btnPrintNow;
-        private C1.Win.C1Command.C1DockingTab tabFilterGL;
-        private C1.Win.C1Command.C1DockingTabPage c1DockingTabPage1;
-        private C1DateEdit dateStarting;
-        private C1Label lblDebitDepartmentCode;
-        private C1Label lblCreditDepartmentCode;
-        private C1Label lblAmount;
-        private C1Label lblCheckNumber;
-        private C1.Win.C1List.C1Combo cmbCreditDept;
-        private C1.Win.C1List.C1Combo cmbDebitDept;
-        private C1Button btnGLFilterDone;
-        private C1Button btnGLFilterOK;
-        private C1.Win.C1List.C1Combo cmbJournalNum;
-        private Label lblJournalNumber;
-        private C1.Win.C1List.C1Combo cmbCheckStatus;
-        private Label lblCheckStatus;
-        private C1TextBox txtAmount;
-        private C1TextBox txtCheckNum;
-        private C1.Win.C1List.C1Combo cmbVendorIDCode;
-        private C1.Win.C1List.C1Combo cmbCreditAcctNum;
-        private C1.Win.C1List.C1Combo cmbDebitAcctNum;
-        private Label lblVendorIDCode;
-        private Label lblCreditAccount;
-        private Label lblDebitAccount;
-        private C1DateEdit dateEnding;
-        private Label lblStartingDate;
-        private Label lblEndingDate;
-        private C1Button btnClosePrint;
 
         public frmGLEntries()
         {

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Utilities;
 using C1.Win.C1FlexGrid;
 using C1.Win.C1Command;
 

@@ -6,8 +6,6 @@ using System.Windows.Forms;
 using System.Drawing;
 using C1.Win.C1List;
 using C1.Win.C1FlexGrid;
-using WindowsApplication_GL.Resources;
-using WindowsApplication_GL.NewPojos;
 using WindowsApplication_GL.Business_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer

@@ -3,7 +3,6 @@ using System.ComponentModel;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using Presentation_Class;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {
@@ -127,7 +126,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (dialogResult == DialogResult.Yes)
                 {
                     //if they want to add new vendor call the form
-                    frmAddNewVendor addNewVendorForm = new frmAddNewVendor(cmbVendorId.Text);
+                    frmAddNewMainVendor addNewVendorForm = new frmAddNewMainVendor(cmbVendorId.Text);
 
                     //style the form based on the applicaction wide format
                     addNewVendorForm.VisualStyle = VeltaTec.visualStyle;

@@ -8,8 +8,6 @@ using System.Collections.Generic;
 using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
-using WindowsApplication_GL.DataBaseAccess;
-using static WindowsApplication_GL.Presentation_Layer.frmGlCreditDebitQuickEntry;
 
 namespace WindowsApplication_GL.Presentation_Layer {
     public partial class frmGlDebitQuickEntry : C1RibbonForm {

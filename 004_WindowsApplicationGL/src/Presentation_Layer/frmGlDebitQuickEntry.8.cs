@@ -6,8 +6,6 @@ using System.Linq;
 using System;
 using System.Windows.Forms.VisualStyles;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
-using WindowsApplication_GL.Library;
 using C1.Win.C1Command;
 using C1.Win.C1InputPanel;
 using C1.Win.C1List;

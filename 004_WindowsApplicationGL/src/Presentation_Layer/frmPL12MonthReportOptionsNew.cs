@@ -4,10 +4,8 @@ using System.Windows.Forms;
 using C1.Win.C1Input;
 using WindowsApplication_GL.Business_Layer;
 using System.Drawing;
-using DataAccessLayer;
 using System.Linq.Expressions;
 using System.Linq;
-using WindowsApplication_GL.Class_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

@@ -4,10 +4,6 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
-using WindowsApplication_GL.DataLayer;
-using WindowsApplication_GL.BusinessLayer;
-using ExtensionMethods;
-using WindowsApplication_GL.Utilities;
 using WindowsApplication_GL.Business_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer

@@ -5,15 +5,12 @@ using System.Windows.Forms;
 using System.Data;
 using System.Data.OleDb;
 using C1.Win.C1Input;
-using WindowsApplication_GL.Naming_Convention;
 using WindowsApplication_GL.Business_Layer;
 using C1.C1Report;
 using C1.C1Preview;
-using WindowsApplicationGL;
 using System.ComponentModel;
 using C1.Win.C1FlexGrid;
 using System.Windows;
-using ERPReportViewer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

@@ -5,12 +5,9 @@ using System.Linq;
 using System.Windows.Forms;
 using C1.C1Report;
 
-using WindowsApplication_GL.MultiLanguage;
 using WindowsApplication_GL.Business_Layer;
 using CoolPrintPreview;
-using WindowsApplication_GL.Data_Layer;
 using WindowsApplication_GL.Presentation_Layer;
-using WindowsApplication_GL.Data_Management_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

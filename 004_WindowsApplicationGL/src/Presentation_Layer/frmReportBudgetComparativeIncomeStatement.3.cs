@@ -15,16 +15,6 @@ namespace WindowsApplication_GL.Presentation_Layer
 {
     public partial class frmReportBudgetComparativeIncomeStatement : Form
     {
-        GLController glc;
-        GLSetupTable glSetUp;
-        List<GLGroupChartOfAccountsTable> gcoas;
-        List<ReportBudgetComparativeTable> salesOrIncome;
-        List<ReportBudgetComparativeTable> costOfSales;
-        List<ReportBudgetComparativeTable> operatingExpense;
-        List<ReportBudgetComparativeTable> otherIncome;
-        List<ReportBudgetComparativeTable> otherExpenses;
-        List<ReportBudgetComparativeTable> provisionForTax;
-        bool inventorySetupOK;
 
         // Sets beginning / ending inventory entries
         private List<ReportBudgetComparativeTable> setInventory(ReportOptions options)

@@ -7,7 +7,6 @@ using System.Linq;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

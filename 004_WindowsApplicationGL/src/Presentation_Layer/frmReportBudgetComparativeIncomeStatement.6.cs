@@ -6,7 +6,6 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 using System.Xml.Serialization;
 
 namespace WindowsApplication_GL.Presentation_Layer

@@ -2,7 +2,6 @@ using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
 using System.Data.SqlClient;
 using C1.Win.C1Report;
-using WindowsApplication_GL.DAL;
 using C1.Win.C1FlexGrid;
 namespace WindowsApplication_GL.Presentation_Layer
 {

@@ -4,7 +4,6 @@ using System.ComponentModel;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using AME.Reports;
 using C1Reports;
 using CoolPrintPreview;
 

@@ -3,15 +3,10 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
 using C1.Win.C1Command;
-using WindowsApplication_GL.Data_Access;
 using C1.Win.C1List;
 using C1.Win.C1Ribbon;
 using WindowsApplication_GL.Business_Layer;
-using ERP_Client_Version_1_new;
 using C1.C1Pdf;
-using AME;
-using AME.Data;
-using AME.Data.SqlServerCe;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

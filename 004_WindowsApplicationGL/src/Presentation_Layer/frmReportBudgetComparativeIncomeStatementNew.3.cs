@@ -3,10 +3,8 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
 
-using WindowsApplication_GL.Utilities;
 using WindowsApplication_GL.Business_Layer;
 
-using ERP_Reports;
 using C1.Win.C1Input;
 using C1.Win.C1FlexGrid;
 using C1.Win.C1FlexGrid.Util;

@@ -12,19 +12,9 @@ namespace WindowsApplication_GL.Presentation_Layer
     public partial class frmReportBudgetComparativeIncomeStatementNew : System.Windows.Forms.Form
     {
         #region private variables
-        private GLController glc = new GLController();
-        private GLSetupTable glSetUp = new GLSetupTable();
 
-        private List<GLGroupChartOfAccountsTable> gcoas = new List<GLGroupChartOfAccountsTable>();
 
-        private List<ReportBudgetComparativeTable> salesOrIncome = new List<ReportBudgetComparativeTable>();
-        private List<ReportBudgetComparativeTable> costOfSales = new List<ReportBudgetComparativeTable>();
-        private List<ReportBudgetComparativeTable> operatingExpense = new List<ReportBudgetComparativeTable>();
-        private List<ReportBudgetComparativeTable> otherIncome = new List<ReportBudgetComparativeTable>();
-        private List<ReportBudgetComparativeTable> otherExpenses = new List<ReportBudgetComparativeTable>();
-        private List<ReportBudgetComparativeTable> provisionForTax = new List<ReportBudgetComparativeTable>();
 
-        private bool inventorySetupOK = false;
         #endregion
 
         #region calculation functions

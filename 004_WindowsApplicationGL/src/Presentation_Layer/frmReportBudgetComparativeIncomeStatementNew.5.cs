@@ -14,9 +14,6 @@ namespace WindowsApplication_GL.Presentation_Layer
 {
     public partial class frmReportBudgetComparativeIncomeStatementNew : Form
     {
-        private GLSetupTable glSetUp;
-        private List<ReportBudgetComparativeTable> salesOrIncome = new List<ReportBudgetComparativeTable>();
-        private List<ReportBudgetComparativeTable> costOfSales = new List<ReportBudgetComparativeTable>();
 
         /// <summary>
         /// Builds the gross profit row from the two lists, which must be loaded before this is

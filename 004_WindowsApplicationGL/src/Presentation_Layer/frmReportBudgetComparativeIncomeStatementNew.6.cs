@@ -1,8 +1,6 @@
 using System.Linq;
 using System.Windows.Forms;
-using AME_Report_dll;
 using WindowsApplication_GL.Business_Layer;
-using QueryDataClassesDatabase1;
 using C1.Win.C1FlexGrid;
 
 namespace WindowsApplication_GL.Presentation_Layer

@@ -9,7 +9,6 @@ using WindowsApplication_GL.Business_Layer;
 using WindowsApplication_GL.Properties;
 using C1.C1Report;
 using System.IO.IsolatedStorage;
-using WindowsApplication_GL.Source;
 using System.Collections.Concurrent;
 using System.Xml.Serialization;
 

@@ -11,7 +11,6 @@ using System.ComponentModel;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 using C1.Win.C1Command;
 using C1.Win.C1Input;
 using C1.Win.C1List;

@@ -2,7 +2,6 @@ using System.Collections.Generic;
 using System.Linq;
 using C1.Win.C1Ribbon;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 using C1.C1Preview;
 using C1.Win.C1FlexGrid;
 using System.Windows.Forms;

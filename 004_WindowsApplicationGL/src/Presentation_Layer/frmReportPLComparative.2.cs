@@ -7,10 +7,8 @@ using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
 
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 using C1.C1Report;
 using System.Data.SqlServerCe;
-using ErikEJ.Data;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

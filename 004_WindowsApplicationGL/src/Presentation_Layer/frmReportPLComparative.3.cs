@@ -3,10 +3,6 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Data.Linq;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Access_Layer;
-using WindowsApplication_GL.Class_Functions;
-using WindowsApplication_GL.Utility_Classes;
-using WindowsApplication_GL.LINQ_Class;
 using System.Windows.Forms;
 using System.Runtime.CompilerServices;
 

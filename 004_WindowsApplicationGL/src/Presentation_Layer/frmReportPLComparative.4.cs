@@ -4,7 +4,6 @@ using C1.Win.C1FlexGrid;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.PLDataSetTableAdapters;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

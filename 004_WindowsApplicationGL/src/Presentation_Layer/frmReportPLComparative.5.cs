@@ -2,12 +2,10 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Data.SqlClient;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Business_Layer.DataSet_List;
 using System.Data.SqlServerCe;
 using C1.Win.C1Command;
 
 using C1.C1Pdf;
-using WindowsApplication_GL.Data_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

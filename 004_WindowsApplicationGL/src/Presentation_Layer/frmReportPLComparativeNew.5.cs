@@ -2,13 +2,10 @@ using System.Linq;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Access_Layer;
 using C1.C1Pdf;
-using ameBusinessLayer;
 using C1.Win.C1Command;
 using System.Drawing.Imaging;
 using System.Data.SqlServerCe;
-using static WindowsApplication_GL.Business_Layer.ReportPrintCustomization;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

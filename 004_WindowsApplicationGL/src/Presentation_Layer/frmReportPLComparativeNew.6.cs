@@ -1,7 +1,6 @@
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Acces_Layer;
 using eus4fsUra60Dryv9b2;
 
 namespace WindowsApplication_GL.Presentation_Layer;

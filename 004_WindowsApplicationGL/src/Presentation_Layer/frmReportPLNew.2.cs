@@ -6,7 +6,6 @@ using System.Windows.Forms;
 using System.Data.SqlServerCe;
 using ErikEJ.SqlCe;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

@@ -2,9 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
-using LorneNix.General_Purpose;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Reports_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

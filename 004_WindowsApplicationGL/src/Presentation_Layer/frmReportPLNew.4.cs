@@ -4,7 +4,6 @@ using System.Linq;
 using System.Windows.Forms;
 using eus4fsUra60Dryv9b2;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 
 using System.Drawing.Design;
 using System.Data;

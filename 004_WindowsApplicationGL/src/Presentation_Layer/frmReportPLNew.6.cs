@@ -4,12 +4,7 @@ using System.Linq;
 using System.Windows.Forms;
 
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.C1Path;
 
-using Action = WindowsApplication_GL.GLUser.Actions;
-using UserResponse = WindowsApplication_GL.GLUtility.UserResponse;
-using STATUS = WindowsApplication_GL.GLUtility.Status;
-using SortInfo = WindowsApplication_GL.GLOperator.SortInfo;
 
 using C1.Win.C1Ribbon;
 using C1.Win.C1FlexGrid;

@@ -5,7 +5,6 @@ using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_layer;
 using C1.C1Pdf;
 using C1.C1Report;
 using CoolPrintPreview;

@@ -6,7 +6,6 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Classes_and_Modules;
 
 #endregion
 

@@ -2,12 +2,9 @@ using System.Drawing;
 using System.Windows.Forms;
 using C1.Win.C1InputPanel;
 using C1.C1Pdf;
-using WinceSqlAccess;
 using System.Data.SqlServerCe;
 using ErikEJ.SqlCe;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Access_Layer;
-using Excel = Microsoft.Office.Interop.Excel;
 using CoolPrintPreview;
 
 namespace WindowsApplication_GL.Presentation_Layer

@@ -9,7 +9,6 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Drawing;
 using WindowsApplication_GL.Business_Layer;
-using WindowsApplication_GL.Data_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {

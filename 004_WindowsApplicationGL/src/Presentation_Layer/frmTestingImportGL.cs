@@ -7,7 +7,6 @@ using System.Drawing;
 using System.IO;
 using System.Windows.Forms;
 using C1.Win.C1Input;
-using WindowsApplication_GL.Class_Layer;
 using System.Data.SqlServerCe;
 
 namespace WindowsApplication_GL.Presentation_Layer

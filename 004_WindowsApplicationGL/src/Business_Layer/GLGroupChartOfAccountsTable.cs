@@ -1,0 +1,32 @@
+using System;
+
+namespace WindowsApplication_GL.Business_Layer
+{
+    /// <summary>
+    /// One chart-of-accounts group (a GL_GroupChartOfAccounts row): header and total account with
+    /// their names. A new instance has empty strings and zero numbers, never null.
+    /// </summary>
+    public class GLGroupChartOfAccountsTable
+    {
+        public long id { get; set; }
+        public string headerName { get; set; }
+        public string totalName { get; set; }
+        public float headerAccount { get; set; }
+        public float totalAccount { get; set; }
+        public bool subGroup { get; set; }
+        public float consolidateThru { get; set; }
+        public string type { get; set; }
+
+        public GLGroupChartOfAccountsTable()
+        {
+            id = 0;
+            headerName = string.Empty;
+            totalName = string.Empty;
+            headerAccount = 0;
+            totalAccount = 0;
+            subGroup = false;
+            consolidateThru = 0;
+            type = string.Empty;
+        }
+    }
+}
