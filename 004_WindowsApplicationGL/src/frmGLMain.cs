@@ -172,7 +172,7 @@ namespace WindowsApplication_GL
                 // subfolder or database file is not caught at this point.
                 if (Directory.Exists(DatabasePath))
                 {
-                    connectionString = @"Data Source=" + xdataSourceName.Value + companyId + @"\tracking.sdf;Password=YOUR_DB_PASSWORD";
+                    connectionString = @"Data Source=" + xdataSourceName.Value + companyId + @"\MyDatabase.sdf;Password=YOUR_DB_PASSWORD";
                 }
                 else
                 {
@@ -183,11 +183,17 @@ namespace WindowsApplication_GL
                 // line and the bank rec path used by BankReconcilationFolderHandler both come from
                 // these globals.
                 WindowsApplication_GL.Business_Layer.VeltaTec.setPaths(companyId, connectionString, visualStyle, DatabasePath, expirationDate);
+                // The Accounts Payable screens GL opens (chart of accounts, GL setup, departments)
+                // read the same company from AP's globals.
+                WindowsApplication_AP.Business_Layer.APGlobalVariables.setPaths(companyId, connectionString, string.Empty, DatabasePath, expirationDate);
+                WindowsApplication_AP.Business_Layer.APGlobalVariables.visualStyle = VeltaTec.visualStyle;
 
                 base.VisualStyle = VeltaTec.visualStyle;
                 
                 // This can show a modal prompt and dialog while the form is still being
                 // constructed, before it is ever shown.
+                initGLSetup();                                                                      //a new company has no GL setup row and no journals yet
+                initJournals();
                 initCOAs();                                                                         //check and create if necessary the GLCOAGroup
                 setStatusBar();
 

@@ -40,10 +40,14 @@ namespace WindowsApplication_GL.Business_Layer
     {
       VeltaTec.companyId = company_Id;
       VeltaTec.dbConnectionString = db_ConnectionString;
-      // A null style is not equal to empty, so it reaches int.Parse, which throws; non-numeric
-      // text also throws.
+      // A number is mapped by setVisualStyle, a name of the VisualStyle enum is taken as it is,
+      // and any other text falls back to Office2007Blue like an unknown number; a null style
+      // throws.
+      int styleNumber;
+      VisualStyle styleNamed;
       if (style != string.Empty)
-        VeltaTec.visualStyle = VeltaTec.setVisualStyle(int.Parse(style));
+        VeltaTec.visualStyle = int.TryParse(style, out styleNumber) ? VeltaTec.setVisualStyle(styleNumber)
+          : Enum.TryParse(style, out styleNamed) ? styleNamed : VeltaTec.setVisualStyle(0);
       // If the XML file is absent, dataPath keeps its earlier value.
       if (data_Path == string.Empty)
         VeltaTec.getDataPath();

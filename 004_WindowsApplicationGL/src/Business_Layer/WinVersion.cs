@@ -51,8 +51,11 @@ namespace WindowsApplication_GL.Business_Layer
 			// The size field has to be filled with the struct's marshaled size before the call.
 			returnVersionInfo.dwOSVersionInfoSize = (uint)Marshal.SizeOf(returnVersionInfo);
 			// A return of zero means success; on any other value info keeps zeros and the method
-			// returns false.
-			if (RtlGetVersion(out returnVersionInfo) == 0)
+			// returns false. Where ntdll.dll does not exist (not Windows) the call fails the same way.
+			int status = -1;
+			try { status = RtlGetVersion(out returnVersionInfo); }
+			catch (DllNotFoundException) { }
+			if (status == 0)
 			{
 				info.Major = returnVersionInfo.dwMajorVersion;
 				info.Minor = returnVersionInfo.dwMinorVersion;
