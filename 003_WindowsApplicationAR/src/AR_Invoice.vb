@@ -72,7 +72,6 @@ Friend Class AR_Invoice
     Private Sub Invoice_RetrieveInfomation()
         Try
             Dim db As New MyDatabaseContext(g_strConnectionString)
-            db.ObjectTrackingEnabled = False
             Dim inv = (From i In db.AR_Invoices Where i.Id = m_MyInvoiceID).FirstOrDefault
             If inv Is Nothing Then Return
 
@@ -133,7 +132,6 @@ Friend Class AR_Invoice
     Private Sub Customer_RetrieveInfomation(ByVal CustomerID As Long, ByVal blnNewInvoice As Boolean)
         Try
             Using db As New MyDatabaseContext(g_strConnectionString)
-                db.ObjectTrackingEnabled = False
                 Dim cus = (From c In db.AR_Customers Where c.Id = CustomerID).FirstOrDefault
                 If cus Is Nothing Then Return
                 Dim a As Main_AddressInfo = If(cus.Main_AddressInfo, New Main_AddressInfo)

@@ -257,7 +257,6 @@ Partial Friend Class AR_ReportC1PrintDocument
     Private Sub PrintReport_Customers(ByVal doc As C1PrintDocument, ByVal strTitle As String)
         SetupReportTitle(doc, strTitle)
         Dim db As New MyDatabaseContext(g_strConnectionString)
-        db.ObjectTrackingEnabled = False
         Dim customers = (From c In db.AR_Customers Order By c.CustomerCode Select c).ToList.Where(Function(c) IsSelected(c.Id)).ToList
         Select Case g_ReportIndex
             Case 29

@@ -63,7 +63,6 @@ Module Module_PrintInvoice
         Try
             C1PdfDocument1.Clear()
             Dim db As New MyDatabaseContext(g_strConnectionString)
-            db.ObjectTrackingEnabled = False
             Dim objBusinessInfo = (From si In db.Main_BusinessInfo Where si.BusinessID = g_strMyCompanyID).FirstOrDefault
             Dim blnFirst As Boolean = True
 
