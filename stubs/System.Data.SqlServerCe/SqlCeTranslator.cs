@@ -21,6 +21,7 @@
 //                                            (SQLite still skips past ids that are in use)
 //   ALTER TABLE t ALTER COLUMN c type [NULL] -> the table is rebuilt with the new column type
 //   SET IDENTITY_INSERT t ON|OFF          -> nothing (SQLite takes explicit ids anyway)
+//   DBCC CHECKIDENT (t, RESEED, n)        -> the next identity becomes n, as ALTER COLUMN ... IDENTITY (n, step)
 // Statements separated by ; run one after the other.
 using System.Collections.Concurrent;
 using System.Collections.Generic;
@@ -264,6 +265,17 @@ namespace System.Data.SqlServerCe
                 return;
             }
             if (st.Count >= 2 && st[0].Is("SET") && st[1].Is("IDENTITY_INSERT")) return;
+            if (st.Count >= 3 && st[0].Is("DBCC") && st[1].Is("CHECKIDENT") && st[2].Kind == K.Group)
+            {
+                var args = SplitCommas(st[2].Items);
+                if (args.Count == 3 && args[0].Count == 1 && args[1].Count == 1 && args[1][0].Is("RESEED") &&
+                    long.TryParse(Emit(args[2]).Replace(" ", ""), out long seed))
+                {
+                    string table = args[0][0].Text;
+                    plan.Steps.Add(new SqlCeStep(c => Reseed(c, table, null, seed)));
+                    return;
+                }
+            }
             plan.Steps.Add(new SqlCeStep(Emit(Rewrite(st, kinds))));
         }
 
@@ -446,13 +458,14 @@ namespace System.Data.SqlServerCe
             }
         }
 
+        /// <summary>The next identity of the table becomes seed; column null: the table's identity column.</summary>
         static int Reseed(SqlCeConnection c, string table, string column, long seed)
         {
             string sql = TableSql(c, table, out string name);
             var def = SplitCommas(Tokenize(sql).First(t => t.Kind == K.Group).Items)
-                .FirstOrDefault(d => d.Count > 0 && string.Equals(d[0].Text, column, StringComparison.OrdinalIgnoreCase));
+                .FirstOrDefault(d => d.Count > 0 && (column == null ? d.Any(t => t.Is("AUTOINCREMENT")) : string.Equals(d[0].Text, column, StringComparison.OrdinalIgnoreCase)));
             if (def == null || !def.Any(t => t.Is("AUTOINCREMENT")))
-                throw new SqlCeException("The column is not an identity column. [ " + table + "." + column + " ]", 25581);
+                throw new SqlCeException("The column is not an identity column. [ " + table + "." + (column ?? "") + " ]", 25581);
             Exec(c, "DELETE FROM sqlite_sequence WHERE name = @v0", name);
             Exec(c, "INSERT INTO sqlite_sequence(name, seq) VALUES (@v0, @v1)", name, seed - 1);
             return 0;
