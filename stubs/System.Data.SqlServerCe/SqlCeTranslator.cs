@@ -22,6 +22,8 @@
 //   ALTER TABLE t ALTER COLUMN c type [NULL] -> the table is rebuilt with the new column type
 //   SET IDENTITY_INSERT t ON|OFF          -> nothing (SQLite takes explicit ids anyway)
 //   DBCC CHECKIDENT (t, RESEED, n)        -> the next identity becomes n, as ALTER COLUMN ... IDENTITY (n, step)
+//   INFORMATION_SCHEMA.COLUMNS            -> the columns of every table (TABLE_NAME, COLUMN_NAME), read
+//                                            from sqlite_master and pragma_table_info
 // Statements separated by ; run one after the other.
 using System.Collections.Concurrent;
 using System.Collections.Generic;
@@ -532,6 +534,16 @@ namespace System.Data.SqlServerCe
                 if (t.IsName && t.Text.Equals("dbo", StringComparison.OrdinalIgnoreCase) && i + 2 < list.Count && list[i + 1].IsOp(".") && list[i + 2].IsName)
                 {
                     i++;
+                    continue;
+                }
+                // INFORMATION_SCHEMA.COLUMNS: one row per column of each table
+                if (t.Is("INFORMATION_SCHEMA") && i + 2 < list.Count && list[i + 1].IsOp(".") && list[i + 2].Is("COLUMNS"))
+                {
+                    items.Add(Group(Tokenize("SELECT m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME " +
+                        "FROM sqlite_master AS m JOIN pragma_table_info(m.name) AS p WHERE m.type = 'table' AND m.name NOT LIKE 'sqlite%'")));
+                    i += 2;
+                    bool aliased = i + 1 < list.Count && (list[i + 1].Is("AS") || (list[i + 1].IsName && !IsKeyword(list[i + 1].Text)));
+                    if (!aliased) items.Add(new Tok(K.Quoted, "COLUMNS"));
                     continue;
                 }
                 // Table hints: WITH (NOLOCK) and the like
