@@ -4,4 +4,6 @@ Partial Class AZ_A1_QRT
     Dim myTextBoxArray1() As TextBox
     Dim myTextBoxArray2() As TextBox
     Dim myTextBoxArray3() As TextBox
+    ' How the tax liability is reported: for the quarter, by month, or by day (the three day grids).
+    Dim listTaxLiability As New List(Of String)({"Quarterly", "Monthly", "Daily"})
 End Class

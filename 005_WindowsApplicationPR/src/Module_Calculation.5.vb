@@ -67,11 +67,11 @@ Partial Module Module_Calculation
 
         'Use filter to reduce processing time
         Dim datPayCodes As DataTable = QueryDatabaseForTable(tableName:="tblPreTaxPayItems",
-                                                             strFilter:="ID ASC")
+                                                             queryCommand:="ID ASC")
 
         'Use filter to reduce processing time
         Dim datDeductionCodes As DataTable = QueryDatabaseForTable(tableName:="tblPreTaxDeductions",
-                                                                   strFilter:="ID ASC")
+                                                                   queryCommand:="ID ASC")
         strSQL = "SELECT * From Table_TaxesSubjectToAndLimit"
 
         Using conn As New SqlCeConnection(g_strConnectionString)

@@ -57,7 +57,7 @@ Partial Module Module_Calculation
                 Dim total As Decimal = 0
                 For Each line In PayrollPayLines(db, datFirstDay, datLastDay).ToList
                     Dim lineState As String = If(bySUICode, line.SUICode, line.StateCode)
-                    If String.IsNullOrEmpty(strState) OrElse String.Equals(lineState, strState, StringComparison.OrdinalIgnoreCase) Then
+                    If IsSameState(lineState, strState) Then
                         If IsSubject(flags, line, flag) Then total += line.TotalAmount.GetValueOrDefault
                     End If
                 Next
@@ -114,7 +114,7 @@ Partial Module Module_Calculation
                     Dim empId As Long = check.IdEmployee.GetValueOrDefault
                     Dim amount As Decimal = line.TotalAmount.GetValueOrDefault
                     Dim inPeriod As Boolean = check.CheckDate.GetValueOrDefault >= datFirstDay
-                    Dim sui As Boolean = String.IsNullOrEmpty(strState) OrElse String.Equals(line.SUICode, strState, StringComparison.OrdinalIgnoreCase)
+                    Dim sui As Boolean = IsSameState(line.SUICode, strState)
                     If IsSubject(flags, line, Function(t) t.FUTA) Then
                         Dim before As Decimal = 0
                         earlierFUTA.TryGetValue(empId, before)
@@ -265,5 +265,168 @@ Partial Module Module_Calculation
     Friend Function GetEndDate(ByVal datDay As Date) As Date
         Return datDay.Date
     End Function
+
+    ' State names as the main window lists them, and the postal codes payroll rows keep.
+    Private ReadOnly m_StateCodes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+        {"Alabama", "AL"},
+        {"Alaska", "AK"},
+        {"Arizona", "AZ"},
+        {"Arkansas", "AR"},
+        {"California", "CA"},
+        {"Colorado", "CO"},
+        {"Connecticut", "CT"},
+        {"Delaware", "DE"},
+        {"District of Columbia", "DC"},
+        {"Florida", "FL"},
+        {"Georgia", "GA"},
+        {"Hawaii", "HI"},
+        {"Idaho", "ID"},
+        {"Illinois", "IL"},
+        {"Indiana", "IN"},
+        {"Iowa", "IA"},
+        {"Kansas", "KS"},
+        {"Kentucky", "KY"},
+        {"Louisiana", "LA"},
+        {"Maine", "ME"},
+        {"Maryland", "MD"},
+        {"Massachusetts", "MA"},
+        {"Michigan", "MI"},
+        {"Minnesota", "MN"},
+        {"Mississippi", "MS"},
+        {"Missouri", "MO"},
+        {"Montana", "MT"},
+        {"Nebraska", "NE"},
+        {"Nevada", "NV"},
+        {"New Hampshire", "NH"},
+        {"New Jersey", "NJ"},
+        {"New Mexico", "NM"},
+        {"New York", "NY"},
+        {"North Carolina", "NC"},
+        {"North Dakota", "ND"},
+        {"Ohio", "OH"},
+        {"Oklahoma", "OK"},
+        {"Oregon", "OR"},
+        {"Pennsylvania", "PA"},
+        {"Puerto Rico", "PR"},
+        {"Rhode Island", "RI"},
+        {"South Carolina", "SC"},
+        {"South Dakota", "SD"},
+        {"Tennessee", "TN"},
+        {"Texas", "TX"},
+        {"Utah", "UT"},
+        {"Vermont", "VT"},
+        {"Virginia", "VA"},
+        {"Virgin Islands", "VI"},
+        {"Washington", "WA"},
+        {"West Virginia", "WV"},
+        {"Wisconsin", "WI"},
+        {"Wyoming", "WY"}}
+
+    ''' <summary>Whether a state value of a payroll row (a name or a postal code) is the state asked for.</summary>
+    Friend Function IsSameState(ByVal strValue As String, ByVal strState As String) As Boolean
+        If String.IsNullOrEmpty(strState) Then Return True
+        If String.IsNullOrEmpty(strValue) Then Return False
+        Dim strCode As String = Nothing
+        If String.Equals(strValue, strState, StringComparison.OrdinalIgnoreCase) Then Return True
+        If m_StateCodes.TryGetValue(strState, strCode) AndAlso String.Equals(strValue, strCode, StringComparison.OrdinalIgnoreCase) Then Return True
+        If m_StateCodes.TryGetValue(strValue, strCode) AndAlso String.Equals(strCode, strState, StringComparison.OrdinalIgnoreCase) Then Return True
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' State income tax withheld (deduction 20) on each day of the three months starting at
+    ''' datFirstDay: (month 0 to 2, day 1 to 31).
+    ''' </summary>
+    Friend Function GetStateWithholdingByDay(ByVal datFirstDay As Date, ByVal strState As String) As Decimal(,)
+        Dim amounts(2, 31) As Decimal
+        Try
+            Dim datLastDay As Date = datFirstDay.AddMonths(3).AddDays(-1)
+            Using db As New MyDatabaseContext(g_strConnectionString)
+                db.ObjectTrackingEnabled = False
+                Dim rows = (From d In db.PR_DeductionInformation
+                            Where d.IdDescription = PR_DeductionDefault._StateWT And d.Main_CheckRegister.CheckType = 2 And
+                                  Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
+                                  d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay
+                            Select d.Amount, d.StateCode, d.Main_CheckRegister.CheckDate).ToList
+                For Each r In rows
+                    If Not IsSameState(r.StateCode, strState) Then Continue For
+                    Dim datCheck As Date = r.CheckDate.Value
+                    Dim intMonth As Integer = (datCheck.Year - datFirstDay.Year) * 12 + datCheck.Month - datFirstDay.Month
+                    amounts(intMonth, datCheck.Day) += Math.Abs(r.Amount.GetValueOrDefault)
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+        Return amounts
+    End Function
+
+    ''' <summary>
+    ''' Fills the day boxes of a state return's three months (box d = day d, box 0 = the month's total)
+    ''' with the state tax withheld on each day of the quarter of g_Year and g_Quarter.
+    ''' </summary>
+    Friend Sub FillDailyTaxLiability(ByVal strState As String, ByVal ParamArray monthBoxes()() As TextBox)
+        Dim datFirstDay As New Date(g_Year, (g_Quarter - 1) * 3 + 1, 1)
+        Dim amounts As Decimal(,) = GetStateWithholdingByDay(datFirstDay, strState)
+        For intMonth As Integer = 0 To Math.Min(2, monthBoxes.Length - 1)
+            Dim total As Decimal = 0
+            For intDay As Integer = 1 To Math.Min(31, monthBoxes(intMonth).Length - 1)
+                monthBoxes(intMonth)(intDay).Text = If(amounts(intMonth, intDay) = 0, "", FormatNumber(amounts(intMonth, intDay), 2))
+                total += amounts(intMonth, intDay)
+            Next
+            monthBoxes(intMonth)(0).Text = FormatNumber(total, 2)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lists in a grid the employees paid wages subject to the state's unemployment tax in the period,
+    ''' one row each: 0 employee ID, 1 social security number, 2 last name, 3 first name, 4 middle
+    ''' initial, 5 the period's subject wages, 6 the part above the state's taxable limit for the year
+    ''' (decLimit, none when 0), 7 the taxable part. Returns the total subject wages.
+    ''' </summary>
+    Friend Function FillEmployeeSUIWages(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal datFirstDay As Date, ByVal datLastDay As Date,
+                                         ByVal strState As String, ByVal decLimit As Decimal) As Decimal
+        Dim total As Decimal = 0
+        grid.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
+        grid.Rows.Count = grid.Rows.Fixed
+        If grid.Cols.Count < 8 Then grid.Cols.Count = 8
+        Try
+            Dim security As New WELSANOR.MainSecurityManager
+            Dim datYearStart As New Date(datFirstDay.Year, 1, 1)
+            Using db As New MyDatabaseContext(g_strConnectionString)
+                db.ObjectTrackingEnabled = False
+                Dim flags = PayTypeFlags(db)
+                Dim lines = PayrollPayLines(db, datYearStart, datLastDay).ToList
+                Dim byEmployee = From line In lines
+                                 Where IsSameState(line.SUICode, strState) AndAlso IsSubject(flags, line, Function(x) x.SUI) AndAlso
+                                       line.Main_CheckRegister.PR_EmployeeInfo IsNot Nothing AndAlso line.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
+                                 Group line By emp = line.Main_CheckRegister.PR_EmployeeInfo Into Group
+                                 Order By emp.LName, emp.FName
+                For Each g In byEmployee
+                    Dim before As Decimal = g.Group.Where(Function(l) l.Main_CheckRegister.CheckDate < datFirstDay).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                    Dim wages As Decimal = g.Group.Where(Function(l) l.Main_CheckRegister.CheckDate >= datFirstDay).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                    If wages = 0 Then Continue For
+                    Dim taxable As Decimal = If(decLimit > 0, Math.Max(0D, Math.Min(wages, decLimit - before)), wages)
+                    Dim r As Integer = grid.Rows.Count
+                    grid.Rows.Add()
+                    grid(r, 0) = g.emp.Id
+                    grid(r, 1) = security.StringDecrypt(g.emp.SSN & "", g_MSGText)
+                    grid(r, 2) = g.emp.LName
+                    grid(r, 3) = g.emp.FName
+                    grid(r, 4) = g.emp.MInitial
+                    grid(r, 5) = FormatNumber(wages, 2)
+                    grid(r, 6) = FormatNumber(wages - taxable, 2)
+                    grid(r, 7) = FormatNumber(taxable, 2)
+                    total += wages
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+        Return total
+    End Function
+
+    ''' <summary>New Jersey's WR-30 wage report: the employees with their wages in the period (as FillEmployeeSUIWages lists them).</summary>
+    Friend Sub RetrieveWR_30_Infomation(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal datFirstDay As Date, ByVal datLastDay As Date)
+        FillEmployeeSUIWages(grid, datFirstDay, datLastDay, "NJ", GetStateSetupInfo(datFirstDay.Year, "New Jersey", 2))
+    End Sub
 
 End Module

@@ -73,7 +73,6 @@ Partial Module HiddenNames
     Friend Const CheckBox1_4 As String = "X"
     Friend Const FONT_8 As String = "FONT_8"
     Friend Const CR_FONT_TAHOMA As String = "CR_FONT_TAHOMA"
-    Friend Const Font_Arial As String = "Font_Arial"
     Friend Const p_f_941_font_general As String = "p_f_941_font_general"
     Friend Const p_f_941_font_eye_general As String = "p_f_941_font_eye_general"
     Friend Const constSSNWage As String = "constSSNWage"
@@ -299,9 +298,7 @@ Partial Module HiddenNames
     Friend Const emozA0x As String = "emozA0x"
     Friend Const emX9ThM As String = "emX9ThM"
     Friend Const ek1Txg1 As String = "ek1Txg1"
-    Friend Const CMB_State As String = "CMB_State"
     Friend Const PR_W2Information_strFields As String = "PR_W2Information_strFields"
-    Friend Const PR_SetUp_Fields As String = "PR_SetUp_Fields"
     Friend Const EWENT As String = "EWENT"
     Friend Const _For As String = "_For"
     Friend Const COMMA As String = ","
@@ -368,6 +365,9 @@ Partial Module HiddenNames
     ' New York's re-employment service fund rate, 0.075% of the wages it is applied to.
     Friend Const ReEmploymentServiceFundRate As Decimal = 0.00075D
     Friend ReadOnly Font_Courier_New As New System.Drawing.Font("Courier New", 11)
+    Friend ReadOnly Font_Arial As New System.Drawing.Font("Arial", 11)
+    ' The adjust-form key of the W-2c print, the one its other versions read.
+    Friend Const PR_W2c_Print As String = "W2c"
     ' Pay type IDs of the salary, sick, vacation and holiday lines of a client entry.
     Friend Const csEmployeeHourlyRateID As String = "csEmployeeHourlyRateID"
     Friend Const csEmployeeSalaryRateID As String = "csEmployeeSalaryRateID"
@@ -626,4 +626,9 @@ Friend NotInheritable Class FileTools
             Case Else : Return "application/octet-stream"
         End Select
     End Function
+End Class
+
+' A font name whose text is not known, as MD_MW508 names it: it holds its key as text.
+Friend NotInheritable Class CMB_State
+    Friend Const State10 As String = "State10"
 End Class

@@ -354,7 +354,7 @@ Module Module_RetrieveInfomation
                                   d.Main_CheckRegister.CheckType = 2 And Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
                                   d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay
                             Select d.Amount, d.StateCode).ToList
-                Return Math.Abs(rows.Where(Function(r) String.IsNullOrEmpty(strState) OrElse String.Equals(r.StateCode, strState, StringComparison.OrdinalIgnoreCase)).Sum(Function(r) r.Amount.GetValueOrDefault))
+                Return Math.Abs(rows.Where(Function(r) IsSameState(r.StateCode, strState)).Sum(Function(r) r.Amount.GetValueOrDefault))
             End Using
         Catch ex As Exception
             Return 0

@@ -28,7 +28,6 @@ Friend Class NY_NYS_45_ATT_19
     Private Sub ActPrint_Click(sender As Object, e As EventArgs) Handles ActPrint.Click
         Dim myFont8 As Font = New Font("Arial Unicode MS", 11)
         Dim myFont10 As Font = New Font("Arial Unicode MS", 9)
-        Dim myPage As Page
 
         ' Clearing first keeps pages from an earlier print out of this document.
         C1PdfDocument1.Clear()

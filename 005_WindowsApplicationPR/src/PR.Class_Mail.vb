@@ -41,6 +41,7 @@ Public Enum PR_TypeEntries
     _Holiday = 5
     _TL = 6
     None = 7
+    Taxes = _EditCheck
 End Enum
 Partial Public Class Class_Mail
 

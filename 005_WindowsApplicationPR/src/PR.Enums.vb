@@ -72,6 +72,7 @@ Friend NotInheritable Class PreparerInfoType
     Friend Const Preparer_EIN As Integer = 3
     Friend Const Preparer_PhoneNo As Integer = 5
     Friend Const Preparer_Address As Integer = 7
+    Friend Const Preparer_City As Integer = 23
     Friend Const Preparer_FirstName As Integer = 17
     Friend Const Preparer_LastName As Integer = 18
     Friend Const Preparer_MiddleName As Integer = 19
@@ -323,4 +324,23 @@ Friend Enum EnumDescription
     PayType = 1
     Deduction = 2
     TaxDeposit = 3
+End Enum
+
+' Reports of the setup lists: the report viewer lays out the list the screen hands over.
+Friend Enum ReportIndex
+    _PayType = 110
+    _PreTaxDeduction = 111
+    _MiscDeduction = 112
+    _EmployeeListing = 113
+    _TaxDepositPayee = 114
+End Enum
+
+' The Oregon quarterly report's position of the maximum unemployment contribution rate.
+Friend Enum PR_SetUp_Fields
+    _MaximumSUIContributionRate = 3
+End Enum
+
+' Report indexes of the report viewer for the screens that name them.
+Friend Enum enumReportDescriptions
+    VacationSickReport = 116
 End Enum

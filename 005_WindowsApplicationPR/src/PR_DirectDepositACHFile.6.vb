@@ -49,7 +49,7 @@ Partial Class PR_DirectDepositACHFile
                     Select CheckDate = RR.CheckDate _
                     ).First()
                 If ResultMaxPayroll IsNot Nothing Then
-                    dteResult = ResultMaxPayroll.CheckDate
+                    dteResult = ResultMaxPayroll.Value
                 End If
                 Return dteResult
             End Using

@@ -84,4 +84,6 @@ Partial Class PR_Employee
     Friend WithEvents txtStreet1 As System.Windows.Forms.TextBox
     Friend WithEvents txtStreet2 As System.Windows.Forms.TextBox
     Friend WithEvents txtZip As System.Windows.Forms.TextBox
+    ' The company's 1099 reference number the screen settings keep for the employee (GetScreenXMLInformation).
+    Friend WithEvents TextBox108 As New TextBox
 End Class

@@ -384,7 +384,7 @@ Partial Friend Class PR_LocalRatesLimitsSetup
                 Dim strLocalName As String = rateInfo.PR_LocalityCode.LocalityName & ""
                 Dim deductions = (From d In dbcon.Main_CheckRegister
                                   Join check In dbcon.PR_DeductionInformation On d.Id Equals check.PostID
-                                  Where d.CheckDate.Year = g_Year AndAlso Not d.CheckVoid AndAlso
+                                  Where d.CheckDate.Value.Year = g_Year AndAlso Not d.CheckVoid AndAlso
                     d.CheckType = 2 And
                     d.PR_EmployeeInfo.EmpType <> 3 AndAlso
                     check.LocalID = rateInfo.IdLocalCode

@@ -127,10 +127,6 @@ Friend Class PR_ReportC1Report
                     PrintReport_5(appPath)
                 Case 6
                     test(appPath)
-                Case 8
-                    PrintReport_8(appPath)
-                Case 9
-                    PrintReport_9(appPath)
                 Case 10
                     PrintReport_10(appPath)
                 Case 11

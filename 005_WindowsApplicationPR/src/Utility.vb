@@ -94,6 +94,9 @@ Module Utility
     Friend Function C1Font_StringFormat_Get(ByVal key As Integer) As String
         Return key.ToString
     End Function
+    Friend Enum ReportListEnum
+        PR_EmployerAnnualReport = 115
+    End Enum
     Friend Enum StateCode
         _CA
     End Enum

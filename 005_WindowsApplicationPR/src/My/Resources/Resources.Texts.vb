@@ -96,7 +96,6 @@ Namespace My.Resources
         Public Const PR_StateRatesLimitsSetup_Rate_SQLMessage As String = "PR_StateRatesLimitsSetup_Rate_SQLMessage"
         Public Const PR_StateRatesLimitsSetup_Rates_SQLMessage As String = "PR_StateRatesLimitsSetup_Rates_SQLMessage"
         Public Const PR_StateRatesLimitsSetup_SUTA_SQLMessage As String = "PR_StateRatesLimitsSetup_SUTA_SQLMessage"
-        Public Const Powerpack As String = "Powerpack"
         Public Const Print_Path As String = "Print_Path"
         Public Const Process_Fail As String = "Process_Fail"
         Public Const Str_MarriedSeparate As String = "Str_MarriedSeparate"
@@ -265,6 +264,9 @@ Namespace My.Resources
     End Class
     Public NotInheritable Class CO_Resources
         Public Const Font_Name As String = "Font_Name"
+    End Class
+    Public NotInheritable Class Powerpack
+        Public Const PR_Font_Name As String = "PR_Font_Name"
     End Class
     Public NotInheritable Class Resource
         Public Const FontName As String = "FontName"

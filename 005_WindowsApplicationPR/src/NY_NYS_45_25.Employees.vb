@@ -1,0 +1,9 @@
+Partial Class NY_NYS_45_25
+
+    ' The employees paid in the quarter with their unemployment-subject wages, in the employee grid
+    ' the form prints from.
+    Private Sub AddEmployeeSUIInfo()
+        Dim datFirstDay As New Date(g_Year, (g_Quarter - 1) * 3 + 1, 1)
+        FillEmployeeSUIWages(C1FlexGrid, datFirstDay, datFirstDay.AddMonths(3).AddDays(-1), g_strState, GetStateSetupInfo(g_Year, g_strState, 2))
+    End Sub
+End Class
