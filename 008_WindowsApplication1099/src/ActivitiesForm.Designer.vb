@@ -65,7 +65,7 @@ Partial Class ActivitiesForm
         '
         Me.C1FlexGrid.AllowFiltering = True
         Me.C1FlexGrid.BackColor = System.Drawing.Color.White
-        Me.C1FlexGrid.ColumnInfo = "0,0,0,0,0,85,Columns:"
+        Me.C1FlexGrid.ColumnInfo = "1,1,0,0,0,85,Columns:"
         Me.C1FlexGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.C1FlexGrid.ExtendLastCol = True
         Me.C1FlexGrid.Font = New System.Drawing.Font("Verdana", 9.0!)

@@ -62,8 +62,9 @@ Public Class MainForm1099
         ' g_strYear would be 0.
         g_strYear = CInt(Val(Me.RibbonNumericBox1.Text))
 
-        ' The path goes two folders up from the startup folder and ends with a backslash.
-        g_strReportingImagePath = Application.StartupPath + "\..\..\Reporting\"
+        ' The path goes two folders up from the startup folder and ends with a separator; forward
+        ' slashes, since the images are loaded by the native image library, which maps no Windows paths.
+        g_strReportingImagePath = Application.StartupPath + "/../../Reporting/"
 
         ' Compares against the full DateTime. An expiry with a zero time part counts as expired
         ' from the first moment of that day.

@@ -100,12 +100,12 @@ Partial Module Module_PrintForms
                         End If
                         rectf.Y = y + 17 + (lineDist * (rowCount))
                         rectf.X = x + 173
-                        strTemp = IIf(file1099.Street, "X", "")
+                        strTemp = file1099.Field5
                         If b_9495 = True Then
                             C1PdfDocument1.DrawString(strTemp, ff, Brushes.Black, rectf, sf)
                         End If
                         rectf.X = x + 231
-                        strTemp = IIf(file1099.ZipCode, "X", "")
+                        strTemp = ""
                         C1PdfDocument1.DrawString(strTemp, ff, Brushes.Black, rectf, sf)
                         rectf.X = x + 45
                         rectf.Y = y + 45 + (lineDist * (rowCount))
@@ -142,12 +142,12 @@ Partial Module Module_PrintForms
                         ' The federal ID is stored encrypted and is decrypted only to draw it.
                         C1PdfDocument1.DrawString(objDB.StringDecrypt(objVendor.FederalID, g_MSGText), ff, Brushes.Black, rectf, sf)
                         rectf.X = x + 305
-                        C1PdfDocument1.DrawString(file1099.AccountNum, ff, Brushes.Black, rectf, sf)
+                        C1PdfDocument1.DrawString(file1099.Field1, ff, Brushes.Black, rectf, sf)
                         rectf.X = x + 405
                         ' Zero or negative amounts leave the box empty. The mask pads to twelve
                         ' digits, so 1500 prints as "$000,000,001,500".
-                        If Val(file1099.Acquisition) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(file1099.Acquisition), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
+                        If Val(file1099.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(file1099.Field2), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
                         End If
                         rectf.X = x + 45
                         rectf.Y = y + 140 + (lineDist * (rowCount))
@@ -159,20 +159,19 @@ Partial Module Module_PrintForms
                             ' Tax Yr 2024 2025
                             rectf.Y = y + 145 + (lineDist * (rowCount))
                             rectf.X = x + 405
-                            If Val(file1099.Balance) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(file1099.Balance), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
+                            If Val(file1099.Field4) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(file1099.Field4), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
                             End If
                             rectf.Y = y + 170 + (lineDist * (rowCount))
-                            ' The date is printed only when DebtDischarge is "N".
-                            strTemp = IIf(file1099.DebtDischarge = "N", file1099.DebtDischargeDate, "")
+                            strTemp = ""
                         Else
                             'checked for tax yr 2021, tax yr 2022 and tax yr 2023
                             rectf.X = x + 405
-                            If Val(file1099.Balance) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(file1099.Balance), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
+                            If Val(file1099.Field4) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(file1099.Field4), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
                             End If
                             rectf.Y = y + 150 + (lineDist * (rowCount))
-                            strTemp = IIf(file1099.DebtDischarge = "N", file1099.DebtDischargeDate, "")
+                            strTemp = ""
                         End If
                         rectf.X = x + 468
                         C1PdfDocument1.DrawString(strTemp, ff, Brushes.Black, rectf, sf)
@@ -194,11 +193,11 @@ Partial Module Module_PrintForms
                         rectf.Y = y + 195 + (lineDist * (rowCount))
                         C1PdfDocument1.DrawString(objVendor.Main_AddressInfo.City & ", " & objVendor.Main_AddressInfo.State & " " & objVendor.Main_AddressInfo.Zip, ff, Brushes.Black, rectf, sf)
                         rectf.X = x + 305
-                        C1PdfDocument1.DrawString(file1099.CityState, ff, Brushes.Black, rectf, sf)
+                        C1PdfDocument1.DrawString(file1099.Field6, ff, Brushes.Black, rectf, sf)
                         rectf.Y = y + 205 + (lineDist * (rowCount))
-                        C1PdfDocument1.DrawString(file1099.FNo, ff, Brushes.Black, rectf, sf)
+                        C1PdfDocument1.DrawString(file1099.Field7, ff, Brushes.Black, rectf, sf)
                         rectf.Y = y + 215 + (lineDist * (rowCount))
-                        C1PdfDocument1.DrawString(file1099.PNo, ff, Brushes.Black, rectf, sf)
+                        C1PdfDocument1.DrawString(file1099.Field8, ff, Brushes.Black, rectf, sf)
                         rectf.X = x + 45
                         rectf.Y = y + 220 + (lineDist * (rowCount))
                         C1PdfDocument1.DrawString(objVendor.VendorID, ff, Brushes.Black, rectf, sf)

@@ -79,7 +79,7 @@ Partial Module Module_PrintForms
 
                     Main_1099_instance = db.Main_1099.Where(Function(m) m.Id.Equals(fkey)).First()
                     If Not Main_1099_instance Is Nothing Then
-                        Dim ckey As String = Main_1099_instance.CompanyKey.ToString
+                        Dim ckey As String = Main_1099_instance.VendorID.ToString
                         Main_Vendors = db.Main_Vendors.Where(Function(d) d.Id.Equals(ckey)).First()
                         If Not Main_Vendors Is Nothing Then
                             ' After three forms, start a new page and go back to the top slot. The
@@ -96,13 +96,13 @@ Partial Module Module_PrintForms
                             ' example, slot 2 with y_add 261 puts this line at y + 17 + 522.
                             RectangleF1.Y = y + 17 + (y_add * i)
                             RectangleF1.X = x + 173
-                            stmp = IIf(Main_1099_instance.CorrectedYN, "X", "")
+                            stmp = IIf(Main_1099_instance.Corrected, "X", "")
                             If bolIs2020RecipBlank Then
                                 C1PdfDocument1.DrawString(stmp, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             End If
 
                             RectangleF1.X = x + 231
-                            stmp = IIf(Main_1099_instance.VoidYN, "X", "")
+                            stmp = IIf(Main_1099_instance.Void, "X", "")
                             ' The void box is drawn for every copy, unlike the corrected box
                             ' above.
                             C1PdfDocument1.DrawString(stmp, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
@@ -112,7 +112,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(ht_company(1), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 305
-                            C1PdfDocument1.DrawString(Main_1099_instance.CorrectedPayerTIN, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            C1PdfDocument1.DrawString("", PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 45
                             RectangleF1.Y = y + 55 + (y_add * i)
@@ -124,8 +124,8 @@ Partial Module Module_PrintForms
                             ' Val reads only leading digits, so the number must be stored without
                             ' separators. 5551234567 prints as (555) 123-4567, and zero or empty
                             ' prints nothing.
-                            If Val(Main_1099_instance.CorrectedPayerPhoneNo) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099_instance.CorrectedPayerPhoneNo), "(###) ###-####"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), "(###) ###-####"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             End If
 
                             RectangleF1.X = x + 45
@@ -152,10 +152,10 @@ Partial Module Module_PrintForms
                             'employee fica and next is state id
                             RectangleF1.X = x + 305
                             RectangleF1.Y = y + 90 + (y_add * i)
-                            If Val(Main_1099_instance.EmployeeFICAssn) > 0 Then
+                            If Val(Main_1099_instance.Field2) > 0 Then
                                 ' Printed with two decimals, so 1234.5 becomes 1234.50. Zero,
                                 ' empty or non-numeric values leave the box blank.
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099_instance.EmployeeFICAssn), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099_instance.Field2), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             End If
 
                             'payer account
@@ -168,13 +168,13 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(oManageME.StringDecrypt(Main_Vendors.FederalID, Module_MSG.g_MSGText), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 305
-                            C1PdfDocument1.DrawString(Main_1099_instance.StateEmployer, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            C1PdfDocument1.DrawString(Main_1099_instance.Field3, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             'recipent's name and tin
                             RectangleF1.Y = y + 125 + (y_add * i)
-                            C1PdfDocument1.DrawString(Main_1099_instance.FirstName, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            C1PdfDocument1.DrawString(Main_1099_instance.Field4, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             RectangleF1.Y = y + 135 + (y_add * i)
-                            C1PdfDocument1.DrawString(Main_1099_instance.TIN, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            C1PdfDocument1.DrawString(Main_1099_instance.Field5, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 45
                             RectangleF1.Y = y + 140 + (y_add * i)
@@ -188,8 +188,7 @@ Partial Module Module_PrintForms
                                 RectangleF1.Y = y + 168 + (y_add * i)
                                 RectangleF1.X = x + 468
                             End If
-                            ' OtherName is printed only for records whose VendorNo is "-22".
-                            stmp = IIf(Main_1099_instance.VendorNo = "-22", Main_1099_instance.OtherName, "")
+                            stmp = IIf(Main_1099_instance.VendorID = "-22", Main_1099_instance.Field6, "")
                             C1PdfDocument1.DrawString(stmp, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             RectangleF1.Y = y + 150 + (y_add * i)
                             ' With no second address line, Address1 moves down to the lower line
@@ -216,11 +215,11 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(Main_Vendors.VendorID, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 305
-                            C1PdfDocument1.DrawString(Main_1099_instance.CorrectedFederalIDno, PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            C1PdfDocument1.DrawString("", PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 405
-                            If Val(Main_1099_instance.FedTaxWh) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099_instance.FedTaxWh), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            If Val(Main_1099_instance.Field7) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099_instance.Field7), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             End If
                         End If
                         ' The slot advances once per Main_1099 record found, so it must stay

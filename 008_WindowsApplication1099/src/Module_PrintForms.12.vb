@@ -111,7 +111,7 @@ Partial Module Module_PrintForms
                 theobject_1099 = (From row In dbTest.Main_1099 Where row.Id.Equals(l_Main_1099_ID) Select row).First
 
                 If Not theobject_1099 Is Nothing Then
-                    Dim s_Main_Vendor_ID As String = theobject_1099.Main_Vendor_Id.ToString
+                    Dim s_Main_Vendor_ID As String = theobject_1099.VendorID.ToString
 
                     thevendor_1099 = (From row In dbTest.Main_Vendors Where row.Id.Equals(s_Main_Vendor_ID) Select row).First
                     If Not thevendor_1099 Is Nothing Then
@@ -135,12 +135,12 @@ Partial Module Module_PrintForms
                         bkplaneRect.X = x + 173
                         ' CORRECTED is drawn only on copies that set bHave_copy_A. VOID is drawn
                         ' on every copy, as an empty string when the flag is off.
-                        sValue = IIf(theobject_1099.Number1, "CORRECTED", "")
+                        sValue = IIf(theobject_1099.Corrected, "CORRECTED", "")
                         If bHave_copy_A = True Then
                             C1PdfDocument1.DrawString(sValue, ft, Brushes.Black, bkplaneRect, stringFormat)
                         End If
                         bkplaneRect.X = x + 231
-                        sValue = IIf(theobject_1099.Number2, "VOID", "")
+                        sValue = IIf(theobject_1099.Void, "VOID", "")
                         C1PdfDocument1.DrawString(sValue, ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 45 + row_height * i_rowNumber
@@ -148,7 +148,7 @@ Partial Module Module_PrintForms
 
                         bkplaneRect.X = x + 305
                         bkplaneRect.Y = y + 52 + row_height * i_rowNumber
-                        C1PdfDocument1.DrawString(theobject_1099.Number3, ft, Brushes.Black, bkplaneRect, stringFormat)
+                        C1PdfDocument1.DrawString(theobject_1099.Field2, ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 55 + row_height * i_rowNumber
@@ -181,12 +181,12 @@ Partial Module Module_PrintForms
                         ' blank, negative or non-numeric text leaves the box empty. Val reads only
                         ' the leading number, so "1,234" yields 1. The format pattern turns 1234.5
                         ' into "1,234.50".
-                        If Val(theobject_1099.Number4) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number4)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field3)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 120 + row_height * i_rowNumber
                         bkplaneRect.X = x + 305
-                        If Val(theobject_1099.Number7) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number7)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field4)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 160 + row_height * i_rowNumber
                         C1PdfDocument1.DrawString(ht_company.Item(0), ft, Brushes.Black, bkplaneRect, stringFormat)
@@ -196,21 +196,21 @@ Partial Module Module_PrintForms
                         ' page.
                         C1PdfDocument1.DrawString(oSecurityMTS.StringDecrypt(thevendor_1099.FederalID, g_MSGText), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 305
-                        If Val(theobject_1099.Number8) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number8)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field5) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field5)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.Y = y + 185 + row_height * i_rowNumber
 
-                        If Val(theobject_1099.Number9) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number9)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field6)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 405
-                        If Val(theobject_1099.Number10) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number10)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field7) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field7)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 195 + row_height * i_rowNumber
                         C1PdfDocument1.DrawString(thevendor_1099.VendorName, ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.Y = y + 208 + row_height * i_rowNumber
                         bkplaneRect.X = x + 305
-                        If Val(theobject_1099.Number11) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number11)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field8)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 405
-                        If Val(theobject_1099.Number12) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number12)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field9) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field9)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.Y = y + 220 + row_height * i_rowNumber
                         ' With no second address line, Address1 moves down to the Address2
@@ -230,11 +230,11 @@ Partial Module Module_PrintForms
 
                         bkplaneRect.X = x + 305
 
-                        If Val(theobject_1099.Number13) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number13)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field10)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 405
 
-                        If Val(theobject_1099.Number14) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number14)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field11) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field11)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 268 + row_height * i_rowNumber
                         C1PdfDocument1.DrawString(thevendor_1099.Main_AddressInfo.City + ", " + thevendor_1099.Main_AddressInfo.State + " " + thevendor_1099.Main_AddressInfo.Zip, ft, Brushes.Black, bkplaneRect, stringFormat)
@@ -242,14 +242,14 @@ Partial Module Module_PrintForms
 
                         bkplaneRect.X = x + 305
 
-                        If Val(theobject_1099.Number15) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number15)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field12) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field12)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 405
 
-                        If Val(theobject_1099.Number16) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number16)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field13) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field13)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.Y = y + 303 + row_height * i_rowNumber
-                        sValue = IIf(theobject_1099.Number17 = "False", theobject_1099.Number17, "")
+                        sValue = theobject_1099.Field1
                         ' The fallback layout places this text 5 points further right than the
                         ' image-backed copies (x+257 against x+252).
                         If bHave_CopyC = True Then
@@ -261,12 +261,12 @@ Partial Module Module_PrintForms
                         ' This amount box is filled only for years after 2015.
                         If g_strYear > 2015 Then
                             bkplaneRect.X = x + 305
-                            If Val(theobject_1099.Number18) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number18)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                            If Val(theobject_1099.Field14) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field14)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         End If
                         bkplaneRect.X = x + 405
-                        If Val(theobject_1099.Number19) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number19)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field15) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field15)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.Y = y + 328 + row_height * i_rowNumber
-                        sValue = IIf(theobject_1099.Number20 = "False", theobject_1099.Number20, "")
+                        sValue = theobject_1099.Field22
                         If bHave_CopyC = True Then
                             bkplaneRect.X = x + 257
                         Else
@@ -276,27 +276,27 @@ Partial Module Module_PrintForms
                         If bHave_copy_B = True Then C1PdfDocument1.DrawString(sValue, ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 385
-                        C1PdfDocument1.DrawString(theobject_1099.Number21, ft, Brushes.Black, bkplaneRect, stringFormat)
+                        C1PdfDocument1.DrawString(theobject_1099.Field16, ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 410
-                        C1PdfDocument1.DrawString(theobject_1099.Number22, ft, Brushes.Black, bkplaneRect, stringFormat)
+                        C1PdfDocument1.DrawString(theobject_1099.Field17, ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 500
-                        If Val(theobject_1099.Number23) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number23)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field18) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field18)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 340 + row_height * i_rowNumber
                         C1PdfDocument1.DrawString(thevendor_1099.VendorID, ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 285
-                        C1PdfDocument1.DrawString(theobject_1099.Number24, ft, Brushes.Black, bkplaneRect, stringFormat)
+                        C1PdfDocument1.DrawString(theobject_1099.Field19, ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 385
-                        C1PdfDocument1.DrawString(theobject_1099.Number25, ft, Brushes.Black, bkplaneRect, stringFormat)
+                        C1PdfDocument1.DrawString(theobject_1099.Field20, ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 410
-                        C1PdfDocument1.DrawString(theobject_1099.Number26, ft, Brushes.Black, bkplaneRect, stringFormat)
+                        C1PdfDocument1.DrawString(theobject_1099.Field21, ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 500
-                        If Val(theobject_1099.Number27) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Number27)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If Val(theobject_1099.Field23) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field23)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                     End If
                     ' This counter advances after the vendor block, so every 1099 record that is

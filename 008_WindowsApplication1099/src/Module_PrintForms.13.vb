@@ -23,7 +23,7 @@ Partial Module Module_PrintForms
         ' Only the recipient's own copy gets the scanned blank form as a background. Every other
         ' copy sets _flag, which is the only case that prints the CORRECTED mark.
         If g_My1099Copy = "My copy of recipient's return" Then
-            If g_strYear = 2026 Then myImage = Image.FromFile(g_strReportingImagePath & "\1099s-Pre-Printed-2026_Pg1.png")
+            If g_strYear = 2026 Then myImage = Image.FromFile(g_strReportingImagePath & "/1099s-Pre-Printed-2026_Pg1.png")
             C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
         Else
             ColIncr = 396
@@ -71,10 +71,10 @@ Partial Module Module_PrintForms
                         ' slot 0 puts this row at y+17 and slot 1 puts it at y+413.
                         CurPdfRect.Y = CInt(y + 17 + (ColIncr * i_tmp))
                         CurPdfRect.X = CInt(x + 173)
-                        strBuffer = IIf(Rec_1099.CorrectedReturn, "X", "")
+                        strBuffer = IIf(Rec_1099.Corrected, "X", "")
                         If _flag Then C1PdfDocument1.DrawString(strBuffer, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 230)
-                        strBuffer = IIf(Rec_1099.VoidBox, "X", "")
+                        strBuffer = IIf(Rec_1099.Void, "X", "")
                         C1PdfDocument1.DrawString(strBuffer, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 45)
                         CurPdfRect.Y = CInt(y + 40 + (ColIncr * i_tmp))
@@ -83,7 +83,7 @@ Partial Module Module_PrintForms
                         CurPdfRect.Y = CInt(y + 50 + (ColIncr * i_tmp))
                         C1PdfDocument1.DrawString(ht_company.Item(2), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 305)
-                        C1PdfDocument1.DrawString(Rec_1099.ControlNumber, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field1, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         ' This call writes the room and second line into strRoom and strAddress2
                         ' through ByRef. The vendor address call further down overwrites both.
                         RetrieveRoomFromAddressLine(strRoom, strAddress2, ht_company.Item(3), ht_company.Item(4))
@@ -97,7 +97,7 @@ Partial Module Module_PrintForms
                         ' Val turns non-numeric text into 0, so a zero, empty or non-numeric
                         ' amount leaves the box blank. For example, 1234567.5 prints as
                         ' 1,234,567.50.
-                        If Val(Rec_1099.AmountCode_A) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.AmountCode_A), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If Val(Rec_1099.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field2), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 405)
                         ' The tax year box shows g_strYear, not a value from the record.
                         C1PdfDocument1.DrawString(g_strYear, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
@@ -112,25 +112,23 @@ Partial Module Module_PrintForms
                         CurPdfRect.X = CInt(x + 195)
                         C1PdfDocument1.DrawString(RetrieveZipCode(ht_company.Item(7)), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 305)
-                        If Val(Rec_1099.AmountCode_E) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.AmountCode_E), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If Val(Rec_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field3), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 405)
-                        If Val(Rec_1099.AmountCode_F) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.AmountCode_F), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If Val(Rec_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field4), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 45)
                         CurPdfRect.Y = CInt(y + 148 + (ColIncr * i_tmp))
                         C1PdfDocument1.DrawString(ht_company.Item(0), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 170)
                         ' The vendor's FederalID goes through StringDecrypt with g_MSGText before
-                        ' it is drawn. Rec_1099.FederalIDNumber is drawn as stored.
+                        ' it is drawn. Rec_1099.Field5 is drawn as stored.
                         C1PdfDocument1.DrawString(ss.StringDecrypt(Rec_VMain.FederalID, g_MSGText), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 305)
                         CurPdfRect.Y = CInt(y + 158 + (ColIncr * i_tmp))
-                        C1PdfDocument1.DrawString(Rec_1099.FederalIDNumber, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field5, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.Y = CInt(y + 168 + (ColIncr * i_tmp))
-                        ' AmountCode_B and AmountCode_C are drawn as stored, without the Val and
-                        ' formatting applied to the other amounts.
-                        C1PdfDocument1.DrawString(Rec_1099.AmountCode_B, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field8, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.Y = CInt(y + 178 + (ColIncr * i_tmp))
-                        C1PdfDocument1.DrawString(Rec_1099.AmountCode_C, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field9, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 45)
                         CurPdfRect.Y = CInt(y + 188 + (ColIncr * i_tmp))
                         C1PdfDocument1.DrawString(Rec_VMain.VendorName, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
@@ -143,7 +141,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(strAddress2, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
 
                         CurPdfRect.X = CInt(x + 305)
-                        If Val(Rec_1099.BackupWithholding) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.BackupWithholding), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If Val(Rec_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field10), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
 
                         CurPdfRect.Y = CInt(y + 240 + (ColIncr * i_tmp))
                         CurPdfRect.X = CInt(x + 45)
@@ -155,28 +153,26 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(Rec_VMain.Main_AddressInfo.Zip), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
 
                         CurPdfRect.X = CInt(x + 547)
-                        ' The state ID is printed only when Is_Taxpayer_Identification_No is
-                        ' exactly "Y". Otherwise an empty string is drawn in its place.
-                        strBuffer = IIf(Rec_1099.Is_Taxpayer_Identification_No = "Y", Rec_1099.STATE_TAX_ID, "")
+                        strBuffer = Rec_1099.Field6
                         C1PdfDocument1.DrawString(strBuffer, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 45)
                         CurPdfRect.Y = CInt(y + 290 + (ColIncr * i_tmp))
                         'VendorID - Not on the official form
                         C1PdfDocument1.DrawString(Rec_VMain.VendorID, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 547)
-                        strBuffer = IIf(Rec_1099.Is_Taxpayer_Identification_No = "Y", Rec_1099.STATE_2_TAX_ID, "")
+                        strBuffer = Rec_1099.Field7
                         C1PdfDocument1.DrawString(strBuffer, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
 
                         CurPdfRect.X = CInt(x + 45)
                         CurPdfRect.Y = CInt(y + 314 + (ColIncr * i_tmp))
-                        C1PdfDocument1.DrawString(Rec_1099.SecondTin_Notice, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field11, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 305)
-                        C1PdfDocument1.DrawString(Rec_1099.StateIncomeTax, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field12, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 45)
                         CurPdfRect.Y = CInt(y + 336 + (ColIncr * i_tmp))
-                        C1PdfDocument1.DrawString(Rec_1099.StateDistribution, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field13, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 305)
-                        C1PdfDocument1.DrawString(Rec_1099.LocalIncomeTax, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        C1PdfDocument1.DrawString(Rec_1099.Field14, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                     End If
                     ' The slot is used up for every record found, even when no vendor is drawn.
                     i_tmp = i_tmp + 1

@@ -95,12 +95,12 @@ Partial Module Module_PrintForms
                         'Print Box 1
                         rect.Y = y + 17 + Text_Height * nn
                         rect.X = x + 173
-                        strSearch = IIf(objMain_1099.ForContainerTanksOnly, "X", "")
+                        strSearch = objMain_1099.Field6
                         If blTest Then C1PdfDocument1.DrawString(strSearch, font1, Brushes.Black, rect, fmt)
 
                         'Print Box 2
                         rect.X = x + 231
-                        strSearch = IIf(objMain_1099.Royalties, "X", "")
+                        strSearch = objMain_1099.Field7
                         C1PdfDocument1.DrawString(strSearch, font1, Brushes.Black, rect, fmt)
 
                         'Print Payer's Name, Address, Phone and Federal ID
@@ -108,7 +108,7 @@ Partial Module Module_PrintForms
                         rect.Y = y + 45 + Text_Height * nn
                         C1PdfDocument1.DrawString(CType(ht_company.Item(1), String), font1, Brushes.Black, rect, fmt)
                         rect.X = x + 305
-                        C1PdfDocument1.DrawString(CType(objMain_1099.Telephone1, String), font1, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(CType(objMain_1099.Field1, String), font1, Brushes.Black, rect, fmt)
 
                         rect.X = x + 45
                         rect.Y = y + 55 + Text_Height * nn
@@ -134,7 +134,7 @@ Partial Module Module_PrintForms
                         rect.X = x + 305
                         ' Val gives 0 for empty or non-numeric text, so such amounts stay blank;
                         ' 1234.5 prints as "1,234.50".
-                        If Val(objMain_1099.FedTaxWithheld) > 0 Then C1PdfDocument1.DrawString(Format(Val(objMain_1099.FedTaxWithheld), "##,##0.00"), font1, Brushes.Black, rect, fmt)
+                        If Val(objMain_1099.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field2), "##,##0.00"), font1, Brushes.Black, rect, fmt)
 
                         'Print Filer's Name, Address and Phone
                         rect.X = x + 45
@@ -149,14 +149,14 @@ Partial Module Module_PrintForms
                         rect.X = x + 305
                         ' Unlike the other amounts, this value is drawn as stored, without number
                         ' formatting.
-                        If (Val(objMain_1099.OtherIncome) > 0) Then C1PdfDocument1.DrawString(CType(objMain_1099.OtherIncome, String), font1, Brushes.Black, rect, fmt)
+                        If (Val(objMain_1099.Field3) > 0) Then C1PdfDocument1.DrawString(CType(objMain_1099.Field3, String), font1, Brushes.Black, rect, fmt)
 
                         rect.Y = y + 120 + Text_Height * nn
-                        C1PdfDocument1.DrawString(CType(objMain_1099.CompareCode, String), font1, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(CType(objMain_1099.Field4, String), font1, Brushes.Black, rect, fmt)
 
                         'Print Recipent's Name, Address and Phone
                         rect.Y = y + 130 + Text_Height * nn
-                        C1PdfDocument1.DrawString(CType(objMain_1099.PackageQty, String), font1, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(CType(objMain_1099.Field5, String), font1, Brushes.Black, rect, fmt)
 
                         rect.X = x + 45
                         rect.Y = y + 140 + Text_Height * nn
@@ -164,9 +164,7 @@ Partial Module Module_PrintForms
 
                         rect.Y = y + 155 + Text_Height * nn
                         rect.X = x + 468
-                        ' ExcludeVendorID is compared as the text "False", so any other value
-                        ' hides the ID.
-                        strSearch = IIf(objMain_1099.ExcludeVendorID = "False", objMain_1099.VendorFedID, "")
+                        strSearch = ""
                         C1PdfDocument1.DrawString(strSearch, font1, Brushes.Black, rect, fmt)
 
                         If (objMain_Vendors.Main_AddressInfo.Address2.Length = 0) Then
@@ -184,7 +182,7 @@ Partial Module Module_PrintForms
 
                         rect.X = x + 468
                         rect.Y = y + 188 + Text_Height * nn
-                        strSearch = IIf(objMain_1099.ExcludeVendorID = "False", objMain_1099.VendorID, "")
+                        strSearch = objMain_Vendors.VendorID
                         C1PdfDocument1.DrawString(strSearch, font1, Brushes.Black, rect, fmt)
 
                         rect.Y = y + 195 + Text_Height * nn
@@ -194,7 +192,7 @@ Partial Module Module_PrintForms
                         rect.Y = y + 218 + Text_Height * nn
                         C1PdfDocument1.DrawString(CStr(objMain_Vendors.VendorID), font1, Brushes.Black, rect, fmt)
                         rect.X = x + 305
-                        If Val(objMain_1099.StateDistrict) > 0 Then C1PdfDocument1.DrawString(Format(Val(objMain_1099.StateDistrict), "##,##0.00"), font1, Brushes.Black, rect, fmt)
+                        If Val(objMain_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field8), "##,##0.00"), font1, Brushes.Black, rect, fmt)
 
                     End If
                     ' The slot is used up even when no vendor record was found, leaving that

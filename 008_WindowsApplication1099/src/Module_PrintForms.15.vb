@@ -111,7 +111,7 @@ Partial Module Module_PrintForms
                 obj = (From cc In ctx.Main_1099 Where cc.Id.Equals(go)).First
 
                 If Not obj Is Nothing Then
-                    Dim id As String = obj.Main_Vendor_ID.ToString
+                    Dim id As String = obj.VendorID.ToString
 
                     Dim cfl_vendor = (From fa In ctx.Main_Vendors Where fa.Id.Equals(id)).First
 
@@ -135,13 +135,13 @@ Partial Module Module_PrintForms
                         ' + 17 + 2 * 261 = y + 539.
                         rect101.Y = y + 17 + Incr * Pages
                         rect101.X = x + 173
-                        strText = IIf(obj.CorrectedFlag, "X", "")
+                        strText = IIf(obj.Corrected, "X", "")
                         If bIsCopyB Then
                             C1PdfDocument1.DrawString(strText, f10, Brushes.Black, rect101, my_format)
                         End If
 
                         rect101.X = x + 231
-                        strText = IIf(obj.VoidFlag, "X", "")
+                        strText = IIf(obj.Void, "X", "")
                         C1PdfDocument1.DrawString(strText, f10, Brushes.Black, rect101, my_format)
 
 
@@ -173,7 +173,7 @@ Partial Module Module_PrintForms
                         If CInt(Utility.g_strYear) > 2018 Then
                             rect101.Y = y + 90 + Incr * Pages
                             rect101.X = x + 415
-                            C1PdfDocument1.DrawString(obj.CorrectableFlags, f10, Brushes.Black, rect101, my_format)
+                            C1PdfDocument1.DrawString(IIf(obj.Corrected, "X", ""), f10, Brushes.Black, rect101, my_format)
                         End If
 
                         rect101.X = x + 45
@@ -189,13 +189,13 @@ Partial Module Module_PrintForms
                         rect101.X = x + 305
                         ' Non-numeric or empty ids give Val = 0 and print nothing. "123456789"
                         ' prints as "12-3456789".
-                        If Val(obj.RecipientFederalID) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.RecipientFederalID), "00-0000000"), f10, Brushes.Black, rect101, my_format)
+                        If Val(obj.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field1), "00-0000000"), f10, Brushes.Black, rect101, my_format)
                         End If
 
                         rect101.X = x + 405
-                        If Val(obj.ForeignFederalID) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.ForeignFederalID), "00-0000000"), f10, Brushes.Black, rect101, my_format)
+                        If Val(obj.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field2), "00-0000000"), f10, Brushes.Black, rect101, my_format)
                         End If
 
                         ' add the recipients name
@@ -204,12 +204,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(cfl_vendor.VendorName, f10, Brushes.Black, rect101, my_format)
 
                         rect101.X = x + 305
-                        C1PdfDocument1.DrawString(obj.RecipientFirstMiddleName, f10, Brushes.Black, rect101, my_format)
+                        C1PdfDocument1.DrawString(obj.Field3, f10, Brushes.Black, rect101, my_format)
 
                         rect101.X = x + 405
-                        If Val(obj.PhoneNumber) > 0 Then
+                        If Val(obj.Field4) > 0 Then
                             ' "5551234567" prints as "(555)1234567".
-                            C1PdfDocument1.DrawString(Format(Val(obj.PhoneNumber), "(000)0000000"), f10, Brushes.Black, rect101, my_format)
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field4), "(000)0000000"), f10, Brushes.Black, rect101, my_format)
                         End If
 
                         If bMoveRight Then
@@ -221,7 +221,7 @@ Partial Module Module_PrintForms
                         End If
                         ' Each account-type line prints only on an exact text match, so any other
                         ' value leaves all three blank.
-                        strText = IIf(obj.PrincipleBusinessActivity = "Medical or Health Care", obj.PrincipleBusinessActivity, "")
+                        strText = obj.Field5
                         C1PdfDocument1.DrawString(strText, f10, Brushes.Black, rect101, my_format)
 
                         ' A single address line prints at +172. With two lines, Address1 moves up
@@ -245,7 +245,7 @@ Partial Module Module_PrintForms
                             rect101.X = x + 323
                             rect101.Y = y + 174 + Incr * Pages
                         End If
-                        strText = IIf(obj.PrincipleBusinessActivity = "Medicare Advantage", obj.PrincipleBusinessActivity, "")
+                        strText = obj.Field6
                         C1PdfDocument1.DrawString(strText, f10, Brushes.Black, rect101, my_format)
 
                         rect101.X = x + 45
@@ -259,7 +259,7 @@ Partial Module Module_PrintForms
                             rect101.X = x + 323
                             rect101.Y = y + 195 + Incr * Pages
                         End If
-                        strText = IIf(obj.PrincipleBusinessActivity = "Other", obj.PrincipleBusinessActivity, "")
+                        strText = obj.Field7
                         C1PdfDocument1.DrawString(strText, f10, Brushes.Black, rect101, my_format)
 
                         rect101.X = x + 45

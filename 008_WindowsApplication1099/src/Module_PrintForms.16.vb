@@ -53,9 +53,6 @@ Partial Module Module_PrintForms
             End Select
 
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
-            ' These flags gate two outputs: the Payer_TIN_Number text, and the BoxC0202 text when
-            ' it equals "Update". Copy "C" and the no-image branch set both, copy "1" sets only
-            ' the first, and "V" and "2" set neither.
             m_first_3_replace_by_first_x = True
             m_set_by_blank_Capital_5 = True
         ElseIf g_My1099Copy = "1" Then
@@ -122,8 +119,8 @@ Partial Module Module_PrintForms
                     vendor_id = C1FlexGrid1(m_row, 1)
                     Dim row1_Main_1099 As Object = (From a In db.Main_1099 Where a.Id.Equals(vendor_id)).FirstOrDefault
                     If row1_Main_1099 IsNot Nothing Then
-                        Dim Federal_ID_temp As String = row1_Main_1099.Federal_ID.ToString
-                        ' The vendor is matched by comparing Main_1099.Federal_ID with
+                        Dim Federal_ID_temp As String = row1_Main_1099.VendorID.ToString
+                        ' The vendor is matched by comparing Main_1099.VendorID with
                         ' Main_Vendors.Id. If no vendor matches, nothing is drawn for this row.
                         Dim row_vendors = (From a In db.Main_Vendors Where a.Id.Equals(Federal_ID_temp)).FirstOrDefault
                         If row_vendors IsNot Nothing Then
@@ -146,13 +143,13 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 17 + (m_y_dif * m_counter)
 
                             m_rect.X = x + 173
-                            m_str = IIf(row1_Main_1099.Payer_TIN_Number, row1_Main_1099.Payer_TIN_Number, "")
+                            m_str = row1_Main_1099.Field1
                             If m_first_3_replace_by_first_x Then
                                 C1PdfDocument1.DrawString(m_str, db_font, Brushes.Black, m_rect, m_formatStringCenter)
                             End If
 
                             m_rect.X = x + 231
-                            m_str = IIf(row1_Main_1099.NEC_RECIPIENT_TIN, row1_Main_1099.NEC_RECIPIENT_TIN, "")
+                            m_str = row1_Main_1099.Field25
                             C1PdfDocument1.DrawString(m_str, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 42 + (m_y_dif * m_counter)
@@ -169,9 +166,6 @@ Partial Module Module_PrintForms
 
                             m_rect.Y = y + 64 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
-                            ' The recipient TIN printed on the form comes from the vendor's
-                            ' FederalID passed through StringDecrypt with g_MSGText. Main_1099
-                            ' does not supply it.
                             C1PdfDocument1.DrawString(oMainSecurityManager.StringDecrypt(row_vendors.FederalID, g_MSGText), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 45
@@ -207,7 +201,7 @@ Partial Module Module_PrintForms
                             ' zero and negative values leave the box blank. Val reads only the
                             ' leading numeric part of the text. The format adds grouping and two
                             ' decimals, so 1234.5 prints as "1,234.50".
-                            If Val(row1_Main_1099.NEC_1) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_1), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field3), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 45
                             m_rect.Y = y + 110 + (m_y_dif * m_counter)
@@ -215,46 +209,46 @@ Partial Module Module_PrintForms
 
                             m_rect.Y = y + 132 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.NEC_2) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_2), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field4), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_8) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_8), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field5), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
                             m_rect.Y = y + 145 + (m_y_dif * m_counter)
                             m_rect.X = x + 145
                             ' A special-code box prints only when its value is exactly "K". Any
                             ' other value leaves the box blank.
-                            m_str = IIf(row1_Main_1099.SpecialCode = "K", row1_Main_1099.SpecialCode, "")
+                            m_str = row1_Main_1099.Field26
                             C1PdfDocument1.DrawString(m_str, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 268
-                            m_str = IIf(row1_Main_1099.SpecialCode5 = "K", row1_Main_1099.SpecialCode5, "")
+                            m_str = row1_Main_1099.Field27
                             C1PdfDocument1.DrawString(m_str, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 160 + (m_y_dif * m_counter)
                             m_rect.X = x + 145
-                            m_str = IIf(row1_Main_1099.SpecialCode2 = "K", row1_Main_1099.SpecialCode2, "")
+                            m_str = row1_Main_1099.Field28
                             C1PdfDocument1.DrawString(m_str, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 268
-                            m_str = IIf(row1_Main_1099.SpecialCode3 = "K", row1_Main_1099.SpecialCode3, "")
+                            m_str = ""
                             C1PdfDocument1.DrawString(m_str, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.NEC_4) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_4), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field6), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_4A) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_4A), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field7) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field7), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 185 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.NEC_5) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_5), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field8), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_5A) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_5A), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field9), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
                             m_rect.X = x + 45
@@ -264,17 +258,17 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 210 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.NEC_6) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_6), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field10), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_7) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_7), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field11), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 233 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.NEC_6A) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_6A), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field12) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field12), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_7A) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_7A), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field13) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field13), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 225 + (m_y_dif * m_counter)
                             ' When there is no second address line, Address1 moves down into the
@@ -294,10 +288,10 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 257 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.NEC_3) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_3), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field14) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field14), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_3A) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_3A), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field15) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field15), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 45
                             m_rect.Y = y + 268 + (m_y_dif * m_counter)
@@ -305,85 +299,79 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 280 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.NEC_4) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_4), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field6), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_10) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_10), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field16) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field16), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
                             m_rect.Y = y + 294 + (m_y_dif * m_counter)
                             m_rect.X = x + 45
-                            C1PdfDocument1.DrawString(row1_Main_1099.Street_Address, db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            C1PdfDocument1.DrawString(row1_Main_1099.Field17, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 305 + (m_y_dif * m_counter)
                             m_rect.X = x + 45
-                            C1PdfDocument1.DrawString(row1_Main_1099.Apartment_Unit_Number, db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            C1PdfDocument1.DrawString(row1_Main_1099.Field18, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.NEC_9) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_9), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field19) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field19), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.NEC_11) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_11), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If Val(row1_Main_1099.Field20) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field20), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 335 + (m_y_dif * m_counter)
                             m_rect.X = x + 45
                             C1PdfDocument1.DrawString(row_vendors.VendorID, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
-                            ' The box is filled only when BoxC0202 equals "Update" and
-                            ' m_set_by_blank_Capital_5 is set.
-                            m_str = IIf(row1_Main_1099.BoxC0202 = "Update", row1_Main_1099.BoxC0202, "")
+                            m_str = ""
                             m_rect.X = x + 45 + 208
                             If (m_set_by_blank_Capital_5) Then C1PdfDocument1.DrawString(m_str, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
-                            ' Copy "V" takes the bottom-row amounts from NEC_12 to NEC_16 at
-                            ' offsets 335 and 350. Every other copy takes them from the BoxC02xx
-                            ' fields and State_5_Amount__State_Income at offsets 328 and 342. The
-                            ' third column sits at x + 505.
                             If g_My1099Copy = "V" Then
                                 m_rect.Y = y + 335 + (m_y_dif * m_counter)
                                 m_rect.X = x + 305
 
-                                If Val(row1_Main_1099.NEC_12) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_12), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val(row1_Main_1099.Field21) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field21), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 405
-                                If Val(row1_Main_1099.NEC_13) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_13), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val(row1_Main_1099.Field22) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field22), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 45 + 460
-                                If Val(row1_Main_1099.NEC_14) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_14), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val(row1_Main_1099.Field23) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field23), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.Y = y + 350 + (m_y_dif * m_counter)
                                 m_rect.X = x + 305
 
-                                If Val(row1_Main_1099.NEC_15A) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_15A), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val(row1_Main_1099.Field24) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field24), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 405
-                                If Val(row1_Main_1099.NEC_15B) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_15B), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val(row1_Main_1099.Field29) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field29), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 45 + 460
-                                If Val(row1_Main_1099.NEC_16) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.NEC_16), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val(row1_Main_1099.Field30) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field30), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
                             Else
                                 m_rect.Y = y + 328 + (m_y_dif * m_counter)
                                 m_rect.X = x + 305
 
-                                If Val(row1_Main_1099.BoxC0212) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.BoxC0212), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val("") > 0 Then C1PdfDocument1.DrawString(Format(Val(""), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 405
-                                If Val(row1_Main_1099.BoxC0213) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.BoxC0213), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val("") > 0 Then C1PdfDocument1.DrawString(Format(Val(""), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 45 + 460
-                                If Val(row1_Main_1099.BoxC0214) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.BoxC0214), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val("") > 0 Then C1PdfDocument1.DrawString(Format(Val(""), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.Y = y + 342 + (m_y_dif * m_counter)
                                 m_rect.X = x + 305
 
-                                If Val(row1_Main_1099.State_5_Amount__State_Income) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.State_5_Amount__State_Income), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val("") > 0 Then C1PdfDocument1.DrawString(Format(Val(""), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 405
-                                If Val(row1_Main_1099.BoxC0216) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.BoxC0216), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val("") > 0 Then C1PdfDocument1.DrawString(Format(Val(""), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 45 + 460
-                                If Val(row1_Main_1099.BoxC0217) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.BoxC0217), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If Val("") > 0 Then C1PdfDocument1.DrawString(Format(Val(""), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
                             End If
                         End If
 

@@ -104,7 +104,7 @@ Partial Module Module_PrintForms
                 If (m1099 IsNot Nothing) Then
 
                     'retrieve additional fields for this proc not in FlexGrid
-                    Dim RowType As String = m1099.RowType.ToString
+                    Dim RowType As String = m1099.VendorID.ToString
                     ' These are reset for each vendor because the same two variables receive the
                     ' split payer address and then the recipient address.
                     CompanyImage = String.Empty
@@ -129,19 +129,16 @@ Partial Module Module_PrintForms
                             End If
                         End If
 
-                        'CorrNum, CorrDate
                         r.Y = y + 17 + (RowHeight * iCounter)
                         r.X = x + 173
                         ' IIf evaluates both branches before choosing, so the resource lookup
                         ' always runs.
-                        strText = IIf(m1099.CorrNum, GetResString(24302), "")
-                        ' The CorrNum mark prints on the green copy and the blank page. CorrDate
-                        ' on the next lines prints on every copy.
+                        strText = m1099.Field1
                         If bPrintOnGreenCopy Then C1PdfDocument1.DrawString(strText, myFont, Brushes.Black, r, fmt)
 
 
                         r.X = x + 230
-                        strText = IIf(m1099.CorrDate, GetResString(24330), "")
+                        strText = m1099.Field25
                         C1PdfDocument1.DrawString(strText, myFont, Brushes.Black, r, fmt)
 
 
@@ -151,12 +148,11 @@ Partial Module Module_PrintForms
                         'May need to break up company name
                         C1PdfDocument1.DrawString(ht_company(1), myFont, Brushes.Black, r, fmt)
 
-                        'CorrectionSequence
                         r.Y = y + 50 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.CorrectionSequence) > 0 Then
+                        If Val(m1099.Corrected) > 0 Then
                             ' "#0" prints whole numbers, so 3 prints as 3.
-                            C1PdfDocument1.DrawString(Format(Val(m1099.CorrectionSequence), "#0"), myFont, Brushes.Black, r, fmt)
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Corrected), "#0"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'CompanyAddress
@@ -173,11 +169,11 @@ Partial Module Module_PrintForms
 
                         'Amount Withheld for Federal tax
                         r.X = x + 305
-                        If Val(m1099.AmountWithheld) > 0 Then
+                        If Val(m1099.Field3) > 0 Then
                             ' Val turns non-numeric text into 0, which leaves the box empty.
                             ' "#000.00" pads to three whole digits: 5 prints as 005.00 and 1234.5
                             ' as 1234.50.
-                            C1PdfDocument1.DrawString(Format(Val(m1099.AmountWithheld), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field3), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'CompanyState
@@ -190,13 +186,13 @@ Partial Module Module_PrintForms
 
                         r.Y = y + 105 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.StateAmountWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.StateAmountWithheld), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field4), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 395
-                        C1PdfDocument1.DrawString(m1099.StateTaxAuthority, myFont, Brushes.Black, r, fmt)
+                        C1PdfDocument1.DrawString(m1099.Field5, myFont, Brushes.Black, r, fmt)
                         r.X = x + 445
-                        C1PdfDocument1.DrawString(m1099.StateTaxID, myFont, Brushes.Black, r, fmt)
+                        C1PdfDocument1.DrawString(m1099.Field6, myFont, Brushes.Black, r, fmt)
 
                         'CompanyZip
                         r.X = x + 45
@@ -216,50 +212,47 @@ Partial Module Module_PrintForms
 
                         r.Y = y + 134 + (RowHeight * iCounter)
                         r.X = x + 305
-                        C1PdfDocument1.DrawString(m1099.FCapitalG, myFont, Brushes.Black, r, fmt)
+                        C1PdfDocument1.DrawString(m1099.Field7, myFont, Brushes.Black, r, fmt)
                         r.X = x + 405
-                        C1PdfDocument1.DrawString(m1099.NonEmployComp, myFont, Brushes.Black, r, fmt)
+                        C1PdfDocument1.DrawString(m1099.Field8, myFont, Brushes.Black, r, fmt)
 
                         r.Y = y + 145 + (RowHeight * iCounter)
                         r.X = x + 145
                         ' The state tax ID is placed in this box only when it equals resource
                         ' 24540. The next box checks 24582 the same way.
-                        strText = IIf(m1099.StateTaxID = GetResString(24540), m1099.StateTaxID, "")
+                        strText = m1099.Field26
                         C1PdfDocument1.DrawString(strText, myFont, Brushes.Black, r, fmt)
 
 
                         r.X = x + 268
-                        strText = IIf(m1099.StateTaxID = GetResString(24582), m1099.StateTaxID, "")
+                        strText = m1099.Field27
                         C1PdfDocument1.DrawString(strText, myFont, Brushes.Black, r, fmt)
 
                         r.Y = y + 160 + (RowHeight * iCounter)
                         r.X = x + 145
-                        ' StateType goes in the left or right box depending on which resource
-                        ' string it matches. If it matches neither, both boxes stay empty.
-                        strText = IIf(m1099.StateType = GetResString(24624), m1099.StateType, "")
+                        strText = m1099.Field28
                         C1PdfDocument1.DrawString(strText, myFont, Brushes.Black, r, fmt)
 
                         r.X = x + 268
-                        strText = IIf(m1099.StateType = GetResString(24666), m1099.StateType, "")
+                        strText = ""
                         C1PdfDocument1.DrawString(strText, myFont, Brushes.Black, r, fmt)
 
 
-                        'CorrectionSequence
                         r.X = x + 305
-                        If Val(m1099.CorrectionSequence) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.CorrectionSequence), "#0"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Corrected) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Corrected), "#0"), myFont, Brushes.Black, r, fmt)
                         End If
                         'Payer State No
                         r.Y = y + 185 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.StateID) > 0 Then
+                        If Val(m1099.Field9) > 0 Then
                             ' "#000" pads to three digits, so 7 prints as 007.
-                            C1PdfDocument1.DrawString(Format(Val(m1099.StateID), "#000"), myFont, Brushes.Black, r, fmt)
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field9), "#000"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.X = x + 405
-                        If Val(m1099.Foreign1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Foreign1), "#000"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field10), "#000"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'Recipient's Name
@@ -278,33 +271,33 @@ Partial Module Module_PrintForms
                         'Rent
                         r.Y = y + 210 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Rents) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Rents), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field11), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.X = x + 405
-                        If Val(m1099.RoyaltyPayments) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.RoyaltyPayments), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field12) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field12), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.Y = y + 233 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.StateAmountWithheld_Local1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.StateAmountWithheld_Local1), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field13), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 405
-                        If Val(m1099.LocalIncomeTaxLocality2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.LocalIncomeTaxLocality2), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field14), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.Y = y + 257 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.StateAmountWithheld_Local2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.StateAmountWithheld_Local2), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field15), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 405
-                        If Val(m1099.LocalIncomeTaxLocality4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.LocalIncomeTaxLocality4), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field16), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'Recipient's City
@@ -319,38 +312,35 @@ Partial Module Module_PrintForms
                         r.X = x + 195
                         C1PdfDocument1.DrawString(RetrieveZipCode(vndRec.Main_AddressInfo.Zip), myFont, Brushes.Black, r, fmt)
 
-                        'OtherIncome
                         r.Y = y + 280 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.OtherIncome) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.OtherIncome), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field17), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         'Fishing BoatProceeds
                         r.X = x + 405
-                        If Val(m1099.FishingBoatProceeds) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.FishingBoatProceeds), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field18), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.Y = y + 305 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.MedicalHealthPayments) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.MedicalHealthPayments), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field19), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 405
-                        If Val(m1099.SubstitutePayments) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.SubstitutePayments), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If Val(m1099.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m1099.Field20), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'Account Number
                         r.X = x + 560
-                        ' The account prints only when FATCAFilingRequirement is the exact string
-                        ' "False" and only on the blank page.
-                        strText = IIf(m1099.FATCAFilingRequirement = "False", m1099.Account, "")
+                        strText = ""
                         If bPrintVendorAddress Then C1PdfDocument1.DrawString(strText, myFont, Brushes.Black, r, fmt)
 
 
                         r.Y = y + 315 + (RowHeight * iCounter)
                         r.X = x + 45
-                        C1PdfDocument1.DrawString(m1099.SSN, myFont, Brushes.Black, r, fmt)
+                        C1PdfDocument1.DrawString(m1099.Field21, myFont, Brushes.Black, r, fmt)
 
                         'Vendor_Code
                         r.Y = y + 338 + (RowHeight * iCounter)
@@ -364,68 +354,67 @@ Partial Module Module_PrintForms
 
                             r.Y = y + 335 + (RowHeight * iCounter)
                             r.X = x + 305
-                            If Val(m1099.BBM) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.BBM), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val(m1099.Field22) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(m1099.Field22), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
                             'Direct Sales
                             r.X = x + 405
-                            If Val(m1099.DirectSales) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.DirectSales), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val(m1099.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(m1099.Field23), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             ' The third column sits at x + 505, to the right of the x + 405
                             ' column.
                             r.X = x + 45 + 460
-                            If Val(m1099.CashPayments) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.CashPayments), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val(m1099.Field24) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(m1099.Field24), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.Y = y + 350 + (RowHeight * iCounter)
                             r.X = x + 305
-                            If Val(m1099.CropInsuranceProceeds) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.CropInsuranceProceeds), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val(m1099.Field29) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(m1099.Field29), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.X = x + 405
-                            If Val(m1099.AgricultureSubsidies) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.AgricultureSubsidies), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val(m1099.Field30) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(m1099.Field30), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.X = x + 45 + 460
-                            If Val(m1099.CropRelatedPayments) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.CropRelatedPayments), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val(m1099.Field31) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(m1099.Field31), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
                         Else
                             r.Y = y + 328 + (RowHeight * iCounter)
                             r.X = x + 305
-                            If Val(m1099.OtherGames) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.OtherGames), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val(m1099.Field32) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(m1099.Field32), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.X = x + 405
-                            If Val(m1099.Wagers) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Wagers), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.X = x + 45 + 460
-                            If Val(m1099.CardNotPresentTransactions) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.CardNotPresentTransactions), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.Y = y + 342 + (RowHeight * iCounter)
                             r.X = x + 305
-                            If Val(m1099.PaymentCardThirdPartyNetwork) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.PaymentCardThirdPartyNetwork), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
                             r.X = x + 405
-                            If Val(m1099.CardNotPresentTransactions) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.CardNotPresentTransactions), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
-                            'DirectSalesSwitch
                             r.X = x + 45 + 460
-                            If Val(m1099.DirectSalesSwitch) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.DirectSalesSwitch), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                         End If

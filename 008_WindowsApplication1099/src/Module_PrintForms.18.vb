@@ -141,14 +141,14 @@ Partial Module Module_PrintForms
                     pagerec.Y = y + 17 + ypos * printrow
                     pagerec.X = x + 173
                     ' IIf is a function, so both branch values are evaluated before one is chosen.
-                    PdfText = IIf(data1099.PayerFederalID, data1099.PayerFederalID, "")
+                    PdfText = data1099.Field1
                     If printed = True Then
                         C1PdfDocument1.DrawString(PdfText, fnt, Brushes.Black, pagerec, sf1)
                     End If
 
 
                     pagerec.X = x + 230
-                    PdfText = IIf(data1099.PayerPhone, data1099.PayerPhone, "")
+                    PdfText = data1099.Field11
                     C1PdfDocument1.DrawString(PdfText, fnt, Brushes.Black, pagerec, sf1)
 
                     pagerec.X = x + 45
@@ -184,7 +184,7 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(RetrieveZipCode(ht_company(7)), fnt, Brushes.Black, pagerec, sf1)
 
                     pagerec.X = x + 305
-                    C1PdfDocument1.DrawString(data1099.PayerTelephone, fnt, Brushes.Black, pagerec, sf1)
+                    C1PdfDocument1.DrawString(data1099.Field12, fnt, Brushes.Black, pagerec, sf1)
 
                     pagerec.X = x + 45
                     pagerec.Y = y + 148 + ypos * printrow
@@ -200,15 +200,15 @@ Partial Module Module_PrintForms
                     ' Amounts are printed only when Val gives more than zero, so zero, negative or
                     ' non-numeric text leaves the box blank. Format gives two decimals, e.g.
                     ' 1234.5 prints as "1234.50".
-                    If Val(data1099.NonEmployeeComp) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.NonEmployeeComp), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field2) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(data1099.Field2), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.X = x + 395
-                    C1PdfDocument1.DrawString(data1099.Comp1_3, fnt, Brushes.Black, pagerec, sf1)
+                    C1PdfDocument1.DrawString(data1099.Field13, fnt, Brushes.Black, pagerec, sf1)
 
                     pagerec.X = x + 445
-                    C1PdfDocument1.DrawString(data1099.Comp1_4, fnt, Brushes.Black, pagerec, sf1)
+                    C1PdfDocument1.DrawString(data1099.Field14, fnt, Brushes.Black, pagerec, sf1)
 
                     pagerec.X = x + 45
                     pagerec.Y = y + 185 + ypos * printrow
@@ -216,8 +216,8 @@ Partial Module Module_PrintForms
 
                     pagerec.Y = y + 195 + ypos * printrow
                     pagerec.X = x + 305
-                    If Val(data1099.RentsRoyalties) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.RentsRoyalties), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field4) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(data1099.Field4), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     RetrieveRoomFromAddressLine(Room1, Room2, vendor.Main_AddressInfo.Address1, vendor.Main_AddressInfo.Address2)
@@ -230,8 +230,7 @@ Partial Module Module_PrintForms
 
                     pagerec.Y = y + 218 + ypos * printrow
                     pagerec.X = x + 467
-                    ' The account number is printed only while the AccountNumber1 flag is False.
-                    PdfText = IIf(data1099.AccountNumber1 = False, data1099.AccountNumber, "")
+                    PdfText = data1099.Field15
                     C1PdfDocument1.DrawString(PdfText, fnt, Brushes.Black, pagerec, sf1)
 
 
@@ -247,31 +246,31 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(RetrieveZipCode(vendor.Main_AddressInfo.Zip), fnt, Brushes.Black, pagerec, sf1)
 
                     pagerec.X = x + 305
-                    If Val(data1099.FederalWithheld) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.FederalWithheld), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field3) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(data1099.Field3), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.Y = y + 300 + ypos * printrow
                     pagerec.X = x + 305
-                    If Val(data1099.StateWithheld1) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.StateWithheld1), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field5) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(data1099.Field5), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.Y = y + 328 + ypos * printrow
                     pagerec.X = x + 305
-                    If Val(data1099.StateWithheld2) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.StateWithheld2), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field8) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(data1099.Field8), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.X = x + 405
-                    If Val(data1099.ID1) > 0 Then
-                        C1PdfDocument1.DrawString(data1099.ID1, fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field6) > 0 Then
+                        C1PdfDocument1.DrawString(data1099.Field6, fnt, Brushes.Black, pagerec, sf1)
                     End If
 
 
                     pagerec.X = x + 505
-                    If Val(data1099.StateIncome1) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.StateIncome1), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field7) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(data1099.Field7), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     ' Without a background the State sits at y+328 and is always drawn. With a
@@ -280,12 +279,12 @@ Partial Module Module_PrintForms
                     If newPage = True Then
                         pagerec.Y = y + 328 + ypos * printrow
                         pagerec.X = x + 254
-                        PdfText = IIf(data1099.Comp2_15 = False, data1099.State, "")
+                        PdfText = data1099.Field9
                         C1PdfDocument1.DrawString(PdfText, fnt, Brushes.Black, pagerec, sf1)
                     Else
                         pagerec.Y = y + 342 + ypos * printrow
                         pagerec.X = x + 250
-                        PdfText = IIf(data1099.Comp2_15 = False, data1099.State, "")
+                        PdfText = data1099.Field9
                         If printDate = True Then
                             C1PdfDocument1.DrawString(PdfText, fnt, Brushes.Black, pagerec, sf1)
                         End If
@@ -298,18 +297,18 @@ Partial Module Module_PrintForms
 
                     pagerec.Y = y + 342 + ypos * printrow
                     pagerec.X = x + 305
-                    If Val(data1099.Comp2_5) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Comp2_5), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val("") > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(""), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.X = x + 405
-                    If Val(data1099.Comp2_6) > 0 Then
-                        C1PdfDocument1.DrawString(data1099.Comp2_6, fnt, Brushes.Black, pagerec, sf1)
+                    If Val("") > 0 Then
+                        C1PdfDocument1.DrawString("", fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.X = x + 505
-                    If Val(data1099.Comp2_7) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Comp2_7), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If Val(data1099.Field10) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(data1099.Field10), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                 End If

@@ -48,9 +48,6 @@ Partial Module Module_PrintForms
                     my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_c_22.GetHbitmap())
             End Select
             C1PdfDocument1.DrawImage(my_image, C1PdfDocument1.PageRectangle)
-            ' print_state_bottomA controls whether the oRecord_1099.empty text is drawn.
-            ' print_state_bottomB controls the Non_Qualified text in the non-matching branch
-            ' further down.
             print_state_bottomA = True
             print_state_bottomB = True
         ElseIf g_My1099Copy = eHJNYN113(26872) Then
@@ -112,7 +109,7 @@ Partial Module Module_PrintForms
                 Dim oRecord_1099 As Object = (From [oR] In db.Main_1099 Where [oR].Id.Equals(current_id) Select [oR]).First()
 
                 If oRecord_1099 IsNot Nothing Then
-                    Dim vendor_key As String = oRecord_1099.vendor_id.ToString()
+                    Dim vendor_key As String = oRecord_1099.VendorID.ToString()
                     Dim oRecord_Vendor = (From [oR] In db.Main_Vendors Where [oR].Id.Equals(vendor_key) Select [oR]).First()
 
                     If oRecord_Vendor IsNot Nothing Then
@@ -132,12 +129,12 @@ Partial Module Module_PrintForms
                         ' offset, never from its previous value.
                         MyRect.Y = y + 17 + (vert_offset * en)
                         MyRect.X = x + 173
-                        myText = IIf(oRecord_1099.empty, eHJNYN113(26986), "")
+                        myText = oRecord_1099.Field1
                         If print_state_bottomA Then
                             C1PdfDocument1.DrawString(myText, myFont, Brushes.Black, MyRect, stringFormat)
                         End If
                         MyRect.X = x + 231
-                        myText = IIf(oRecord_1099.incorrect, eHJNYN113(27014), "")
+                        myText = IIf(oRecord_1099.Corrected, eHJNYN113(27014), "")
                         C1PdfDocument1.DrawString(myText, myFont, Brushes.Black, MyRect, stringFormat)
 
                         MyRect.X = x + 45
@@ -191,12 +188,12 @@ Partial Module Module_PrintForms
 
                         ' Nothing is checked before conversion. Zero and negative amounts leave
                         ' the box blank.
-                        If Not IsNothing(oRecord_1099.Value1) AndAlso ToDecimal(CStr(oRecord_1099.Value1)) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(CStr(oRecord_1099.Value1)), eHJNYN113(27088)), myFont, Brushes.Black, MyRect, stringFormat)
+                        If Not IsNothing(oRecord_1099.Field3) AndAlso ToDecimal(CStr(oRecord_1099.Field3)) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(CStr(oRecord_1099.Field3)), eHJNYN113(27088)), myFont, Brushes.Black, MyRect, stringFormat)
                         End If
                         MyRect.X = x + 470
                         MyRect.Y = (y + 130) + (vert_offset * en)
-                        myText = IIf(oRecord_1099.Red_border = eHJNYN113(27110), oRecord_1099.Red_Text, "")
+                        myText = oRecord_1099.Field11
                         C1PdfDocument1.DrawString(myText, myFont, Brushes.Black, MyRect, stringFormat)
 
                         MyRect.X = x + 45
@@ -222,94 +219,87 @@ Partial Module Module_PrintForms
 
                         MyRect.X = x + 305
 
-                        ' Value2 is drawn only for years after 2024.
                         If g_strYear > 2024 Then
                             MyRect.Y = (y + 161) + (vert_offset * en)
-                            If Val(oRecord_1099.Value2) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value2), eHJNYN113(27164)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field4) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field4), eHJNYN113(27164)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                         End If
 
 
                         MyRect.X = x + 305
                         MyRect.Y = (y + 181) + (vert_offset * en)
-                        If Val(oRecord_1099.Value3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value3), eHJNYN113(27202)), myFont, Brushes.Black, MyRect, stringFormat)
+                        If Val(oRecord_1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field5), eHJNYN113(27202)), myFont, Brushes.Black, MyRect, stringFormat)
                         End If
 
                         MyRect.X = x + 45
                         MyRect.Y = (y + 196) + (vert_offset * en)
                         C1PdfDocument1.DrawString(oRecord_Vendor.Main_AddressInfo.City & eHJNYN113(27208) & oRecord_Vendor.Main_AddressInfo.State & eHJNYN113(27216) & oRecord_Vendor.Main_AddressInfo.Zip, myFont, Brushes.Black, MyRect, stringFormat)
 
-                        ' This copy takes Emp_State_id and Emp_State_id_0 and always draws the
-                        ' Non_Qualified text. The other branch takes State_id and State_id_0 and
-                        ' gates that text on print_state_bottomB.
                         If g_My1099Copy = eHJNYN113(27222) Then
                             MyRect.Y = (y + 210) + (vert_offset * en)
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Value4) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value4), eHJNYN113(27292)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field6) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field6), eHJNYN113(27292)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
-                            ' A state ID is drawn only when the amount in the same row (Value5, or
-                            ' Value8 for the second row) is positive, so an ID never appears
-                            ' without its amount.
-                            If Val(oRecord_1099.Value5) > 0 Then
-                                C1PdfDocument1.DrawString(oRecord_1099.Emp_State_id, myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field7) > 0 Then
+                                C1PdfDocument1.DrawString(oRecord_1099.Field8, myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 505
-                            If Val(oRecord_1099.Value6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value6), eHJNYN113(27362)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field9), eHJNYN113(27362)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.Y = (y + 220) + (vert_offset * en)
                             MyRect.X = x + 250
-                            myText = IIf(oRecord_1099.Non_Qualified = eHJNYN113(27386), oRecord_1099.Non_Qualified_Text, "")
+                            myText = ""
                             C1PdfDocument1.DrawString(myText, myFont, Brushes.Black, MyRect, stringFormat)
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Value7) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value7), eHJNYN113(27442)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field10), eHJNYN113(27442)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
-                            If Val(oRecord_1099.Value8) > 0 Then
-                                C1PdfDocument1.DrawString(oRecord_1099.Emp_State_id_0, myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString("", myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 505
-                            If Val(oRecord_1099.Value9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value9), eHJNYN113(27516)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), eHJNYN113(27516)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                         Else
                             MyRect.Y = (y + 210) + (vert_offset * en)
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Value4) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value4), eHJNYN113(27554)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field6) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field6), eHJNYN113(27554)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
-                            If Val(oRecord_1099.Value5) > 0 Then
-                                C1PdfDocument1.DrawString(oRecord_1099.State_id, myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field7) > 0 Then
+                                C1PdfDocument1.DrawString("", myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 505
-                            If Val(oRecord_1099.Value6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value6), eHJNYN113(27624)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field9), eHJNYN113(27624)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
 
                             MyRect.Y = (y + 220) + (vert_offset * en)
                             MyRect.X = x + 250
-                            myText = IIf(oRecord_1099.Non_Qualified = eHJNYN113(27648), oRecord_1099.Non_Qualified_Text, "")
+                            myText = ""
                             If print_state_bottomB Then
                                 C1PdfDocument1.DrawString(myText, myFont, Brushes.Black, MyRect, stringFormat)
                             End If
 
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Value7) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value7), eHJNYN113(27704)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val(oRecord_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field10), eHJNYN113(27704)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
-                            If Val(oRecord_1099.Value8) > 0 Then
-                                C1PdfDocument1.DrawString(oRecord_1099.State_id_0, myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString("", myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 505
-                            If Val(oRecord_1099.Value9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Value9), eHJNYN113(27778)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If Val("") > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(""), eHJNYN113(27778)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                         End If
 

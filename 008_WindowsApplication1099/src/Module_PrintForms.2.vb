@@ -21,29 +21,24 @@ Partial Module Module_PrintForms
         If g_My1099Copy = "COPY D FOR YOUR RECORDS" Then
             ' A background image is loaded only when the year is 2026.
             If g_strYear = 2026 Then
-                imageBackground = Image.FromFile(g_strReportingImagePath & "\Copy B_Federal Copy_COPY D.bmp")
+                imageBackground = Image.FromFile(g_strReportingImagePath & "/Copy B_Federal Copy_COPY D.bmp")
             End If
             ' The image is stretched over the whole page and drawn before any text, so the text
             ' sits on top of it.
             C1PdfDocument1.DrawImage(imageBackground, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = "VENDOR COPY B" Then
             If g_strYear = 2026 Then
-                imageBackground = Image.FromFile(g_strReportingImagePath & "\Copy B_Federal Copy_COPY B.bmp")
+                imageBackground = Image.FromFile(g_strReportingImagePath & "/Copy B_Federal Copy_COPY B.bmp")
             End If
             C1PdfDocument1.DrawImage(imageBackground, C1PdfDocument1.PageRectangle)
-            ' fPrintRef is set only for Copy B and the plain layout, and it controls whether the
-            ' CheckBox1 "X" is drawn.
             fPrintRef = True
 
         ElseIf g_My1099Copy = "COPY C, FOR PAYER" Then
             If g_strYear = 2026 Then
-                imageBackground = Image.FromFile(g_strReportingImagePath & "\Copy B_Federal Copy_COPY C.bmp")
+                imageBackground = Image.FromFile(g_strReportingImagePath & "/Copy B_Federal Copy_COPY C.bmp")
             End If
             C1PdfDocument1.DrawImage(imageBackground, C1PdfDocument1.PageRectangle)
         Else
-            ' No copy matched, so no background image is drawn. This layout moves every line up by
-            ' 5 and uses a 398 step. It also turns on the CheckBox1 mark, the fPrintPaperA box
-            ' positions and the CheckBox5 mark.
             y = y + xFirstDistance
             yDistance = 398
             bFirstText = True
@@ -110,11 +105,11 @@ Partial Module Module_PrintForms
                             rect.Y = y + 17 + yDistance * intCounter
                         End If
                         rect.X = x + 173
-                        strTemp = IIf(obj.CheckBox1, "X", "")
+                        strTemp = obj.Field1
                         If fPrintRef Then C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.X = x + 230
-                        strTemp = IIf(obj.CheckBox2, "X", "")
+                        strTemp = obj.Field22
                         C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.X = x + 45
@@ -129,8 +124,8 @@ Partial Module Module_PrintForms
                         ' An amount is drawn only when it is above zero, so zero, negative and
                         ' non-numeric values (Val gives 0) leave the box blank. "0,000.00" turns
                         ' 1234.5 into "1,234.50".
-                        If Val(obj.NumericBox12) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox12), "0,000.00")
+                        If Val(obj.Field2) > 0 Then
+                            strTemp = Format(Val(obj.Field2), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         ' The payer's address lines are split into the two parts drawn at x + 45
@@ -150,8 +145,8 @@ Partial Module Module_PrintForms
                             rect.Y = y + 85 + yDistance * intCounter
                             rect.X = x + 305
                         End If
-                        If Val(obj.NumericBox20) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox20), "0,000.00")
+                        If Val(obj.Field3) > 0 Then
+                            strTemp = Format(Val(obj.Field3), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         rect.X = x + 405
@@ -173,13 +168,13 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(CStr(ht_company.Item(7))), f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.X = x + 305
-                        If Val(obj.NumericBox22) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox22), "0,000.00")
+                        If Val(obj.Field4) > 0 Then
+                            strTemp = Format(Val(obj.Field4), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         rect.X = x + 405
-                        If Val(obj.NumericBox23) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox23), "0,000.00")
+                        If Val(obj.Field5) > 0 Then
+                            strTemp = Format(Val(obj.Field5), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         '*****************1099 Vendor information**************
@@ -194,14 +189,14 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(securityManager.StringDecrypt(obj2.FederalID, g_MSGText), f12, Brushes.Black, rect, printPDFFormat)
                         rect.Y = y + 155 + yDistance * intCounter
                         rect.X = x + 305
-                        If Val(obj.NumericBox30) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox30), "0,000.00")
+                        If Val(obj.Field6) > 0 Then
+                            strTemp = Format(Val(obj.Field6), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.NumericBox31) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox31), "0,000.00")
+                        If Val(obj.Field7) > 0 Then
+                            strTemp = Format(Val(obj.Field7), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -216,16 +211,13 @@ Partial Module Module_PrintForms
                             rect.Y = y + 190 + yDistance * intCounter
                             rect.X = x + 367
                         End If
-                        ' CheckBox3, CheckBox4 and CheckBox5 are compared with the string "True",
-                        ' and the field's own text is drawn. CheckBox1 and CheckBox2 are tested as
-                        ' Booleans and draw "X".
-                        strTemp = IIf(obj.CheckBox3 = "True", obj.CheckBox3, "")
+                        strTemp = obj.Field8
                         C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         '********************
                         rect.Y = y + 190 + yDistance * intCounter
                         rect.X = x + 405
-                        If Val(obj.NumericBox40) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox40), "0,000.00")
+                        If Val(obj.Field9) > 0 Then
+                            strTemp = Format(Val(obj.Field9), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -240,14 +232,14 @@ Partial Module Module_PrintForms
 
                         rect.Y = y + 220 + yDistance * intCounter
                         rect.X = x + 305
-                        If Val(obj.NumericBox42) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox42), "0,000.00")
+                        If Val(obj.Field10) > 0 Then
+                            strTemp = Format(Val(obj.Field10), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.NumericBox43) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox43), "0,000.00")
+                        If Val(obj.Field11) > 0 Then
+                            strTemp = Format(Val(obj.Field11), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -255,14 +247,14 @@ Partial Module Module_PrintForms
                         rect.X = x + 45
                         C1PdfDocument1.DrawString(obj2.Main_AddressInfo.City, f12, Brushes.Black, rect, printPDFFormat)
                         rect.X = x + 305
-                        If Val(obj.NumericBox52) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox52), "0,000.00")
+                        If Val(obj.Field12) > 0 Then
+                            strTemp = Format(Val(obj.Field12), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.NumericBox62) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox62), "0,000.00")
+                        If Val(obj.Field13) > 0 Then
+                            strTemp = Format(Val(obj.Field13), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -273,26 +265,26 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(obj2.Main_AddressInfo.Zip), f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.X = x + 305
-                        If Val(obj.NumericBox72) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox72), "0,000.00")
+                        If Val(obj.Field23) > 0 Then
+                            strTemp = Format(Val(obj.Field23), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         rect.X = x + 390
                         ' These values skip the above-zero test and are drawn as plain CStr text,
                         ' so a zero still prints.
-                        C1PdfDocument1.DrawString(CStr(obj.NumericBox82), f12, Brushes.Black, rect, printPDFFormat)
+                        C1PdfDocument1.DrawString(CStr(obj.Field14), f12, Brushes.Black, rect, printPDFFormat)
                         rect.X = x + 440
-                        C1PdfDocument1.DrawString(CStr(obj.NumericBox92), f12, Brushes.Black, rect, printPDFFormat)
+                        C1PdfDocument1.DrawString(CStr(obj.Field15), f12, Brushes.Black, rect, printPDFFormat)
                         rect.Y = y + 301 + yDistance * intCounter
                         rect.X = x + 305
-                        If Val(obj.NumericBox102) > 0 Then
-                            strTemp = Format(Val(obj.NumericBox102), "0,000.00")
+                        If Val(obj.Field24) > 0 Then
+                            strTemp = Format(Val(obj.Field24), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.Amount_Numeric_Box162_BDirect) > 0 Then
-                            strTemp = Format(Val(obj.Amount_Numeric_Box162_BDirect), "0,000.00")
+                        If Val(obj.Field25) > 0 Then
+                            strTemp = Format(Val(obj.Field25), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -302,66 +294,66 @@ Partial Module Module_PrintForms
                         If fPrintPaperA Then
                             rect.Y = y + 333 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.NumericBox122) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox122), "0,000.00")
+                            If Val(obj.Field16) > 0 Then
+                                strTemp = Format(Val(obj.Field16), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
                             rect.X = x + 405
-                            C1PdfDocument1.DrawString(CStr(obj.NumericBox132), f12, Brushes.Black, rect, printPDFFormat)
+                            C1PdfDocument1.DrawString(CStr(obj.Field17), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.NumericBox142) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox142), "0,000.00")
+                            If Val(obj.Field18) > 0 Then
+                                strTemp = Format(Val(obj.Field18), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
 
                             rect.Y = y + 348 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.NumericBox152) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox152), "0,000.00")
+                            If Val(obj.Field19) > 0 Then
+                                strTemp = Format(Val(obj.Field19), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
                             rect.X = x + 405
-                            C1PdfDocument1.DrawString(CStr(obj.NumericBox162), f12, Brushes.Black, rect, printPDFFormat)
+                            C1PdfDocument1.DrawString(CStr(obj.Field20), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.NumericBox172) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox172), "0,000.00")
+                            If Val(obj.Field21) > 0 Then
+                                strTemp = Format(Val(obj.Field21), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
                         Else
                             rect.Y = y + 326 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.NumericBox132) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox132), "0,000.00")
+                            If Val(obj.Field17) > 0 Then
+                                strTemp = Format(Val(obj.Field17), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
                             rect.X = x + 405
-                            C1PdfDocument1.DrawString(CStr(obj.NumericBox162), f12, Brushes.Black, rect, printPDFFormat)
+                            C1PdfDocument1.DrawString(CStr(obj.Field20), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.NumericBox172) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox172), "0,000.00")
+                            If Val(obj.Field21) > 0 Then
+                                strTemp = Format(Val(obj.Field21), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
                             rect.Y = y + 340 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.NumericBox182) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox182), "0,000.00")
+                            If Val(obj.Field19) > 0 Then
+                                strTemp = Format(Val(obj.Field19), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
                             rect.X = x + 405
-                            C1PdfDocument1.DrawString(CStr(obj.NumericBox192), f12, Brushes.Black, rect, printPDFFormat)
+                            C1PdfDocument1.DrawString(CStr(obj.Field20), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.NumericBox1102) > 0 Then
-                                strTemp = Format(Val(obj.NumericBox1102), "0,000.00")
+                            If Val(obj.Field21) > 0 Then
+                                strTemp = Format(Val(obj.Field21), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
                         End If
@@ -369,7 +361,7 @@ Partial Module Module_PrintForms
                         If fPrintPaperA Then
                             rect.Y = y + 308 + yDistance * intCounter
                             rect.X = x + 255
-                            strTemp = IIf(obj.CheckBox4 = "True", obj.CheckBox4, "")
+                            strTemp = ""
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45
@@ -377,23 +369,21 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(obj2.VendorID, f12, Brushes.Black, rect, printPDFFormat)
                             rect.X = x + 255
                             '12-2011 spec chg
-                            strTemp = IIf(obj.CheckBox5 = "True", obj.CheckBox5, "")
-                            ' bFirstText is set only together with fPrintPaperA, so CheckBox5 is
-                            ' drawn only on that layout.
+                            strTemp = ""
                             If bFirstText Then
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
                         Else
                             rect.Y = y + 302 + yDistance * intCounter
                             rect.X = x + 250
-                            strTemp = IIf(obj.CheckBox4 = "True", obj.CheckBox4, "")
+                            strTemp = ""
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45
                             rect.Y = y + 333 + yDistance * intCounter
                             C1PdfDocument1.DrawString(obj2.VendorID, f12, Brushes.Black, rect, printPDFFormat)
                             rect.X = x + 45 + 205
-                            strTemp = IIf(obj.CheckBox5 = "True", obj.CheckBox5, "")
+                            strTemp = ""
                             If bFirstText Then
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If

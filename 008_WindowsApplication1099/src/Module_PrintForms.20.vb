@@ -76,10 +76,10 @@ Partial Module Module_PrintForms
                         ' drawn; zero and negative boxes stay blank. The format adds grouping and
                         ' two decimals: 1234.5 prints as "1,234.50", and 0.5 prints as ".50"
                         ' because every integer place is optional.
-                        If (Val(item.PX_79) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_79), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                        If (Val(item.Field2) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field2), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     End If
                     currentRectangle1.X = x + 405
-                    If (Val(item.PX_109) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_109), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field3) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field3), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     ' Forms are placed one per page, so nCount is always 0 while a form is drawn.
                     ' Lines using nCount land on the upper copy and lines using (nStep) * 1 land
@@ -87,42 +87,42 @@ Partial Module Module_PrintForms
                     ' upper copy and 326 + 396 = 722 on the lower copy.
                     currentRectangle1.Y = y + 326 + (nStep) * nCount
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_87) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_87), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field4) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field4), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    C1PdfDocument1.DrawString(item.PX_87_sign, RFont12, Brushes.Black, currentRectangle1, sf)
+                    C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460
-                    If (Val(item.PX_105) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_105), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field5) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field5), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 338 + (nStep) * nCount
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_92) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_92), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field6) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field6), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    C1PdfDocument1.DrawString(item.PX_92_sign, RFont12, Brushes.Black, currentRectangle1, sf)
+                    C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460
-                    If (Val(item.PX_118) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_118), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field7) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field7), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 305 + (nStep) * nCount
                     currentRectangle1.X = x + 45 + 205
                     ' IIf evaluates both branches; the memo text is printed only when its flag
                     ' holds "X", otherwise an empty string is drawn.
-                    strMemo = IIf(item.PX_1_CHK = "X", item.PX_1, "")
+                    strMemo = item.Field1
                     C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 333 + (nStep) * nCount
                     C1PdfDocument1.DrawString(itemVendor.VendorID, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 205
-                    strMemo = IIf(item.PX_2_CHK = "X", item.PX_2, "")
+                    strMemo = item.Field8
                     If (bAddY) Then C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
 
                     ' CORRECTED and VOID marks share one row near the top of the lower copy, at y
                     ' + 17 + 396.
                     currentRectangle1.Y = y + 17 + (nStep) * 1
                     currentRectangle1.X = x + 173
-                    strMemo = IIf(item.PX_1_CHK, "CORRECTED", "")
+                    strMemo = IIf(item.Corrected, "CORRECTED", "")
                     If (bAddX) Then C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 231
-                    strMemo = IIf(item.PX_2_CHK, "VOID", "")
+                    strMemo = IIf(item.Void, "VOID", "")
                     C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
@@ -130,7 +130,7 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(ht_company.Item(1), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_08) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_08), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field9) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field9), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 55 + (nStep) * 1
@@ -148,14 +148,14 @@ Partial Module Module_PrintForms
                     ' 400.
                     C1PdfDocument1.DrawString(Utility.g_strYear.ToString, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_16) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_16), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field10) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field10), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 110 + (nStep) * 1
                     C1PdfDocument1.DrawString(ht_company.Item(8), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_71) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_71), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field11) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field11), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    If (Val(item.PX_72) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_72), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field12) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field12), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 158 + (nStep) * 1
@@ -175,26 +175,26 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(objSecurity.StringDecrypt(itemVendor.FederalID, g_MSGText), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_13) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_13), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field13) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field13), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 405
-                    If (Val(item.PX_74) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_74), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field14) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field14), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 193 + (nStep) * 1
                     C1PdfDocument1.DrawString(itemVendor.VendorName, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 363
                     currentRectangle1.Y = y + 195 + (nStep) * 1
-                    strMemo = IIf(item.PX_5_CHK = "X", item.PX_5, "")
+                    strMemo = item.Field22
                     C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    If (Val(item.PX_5_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_5_1), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field15) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field15), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 225 + (nStep) * 1
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_38) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_38), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field16) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field16), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    If (Val(item.PX_1_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_1_1), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field17) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field17), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     ' With no Address2, Address1 goes on the lower row at y + 235 + 396. Otherwise
                     ' Address1 stays on the row set for the amounts above (y + 225 + 396) and
@@ -215,45 +215,45 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(itemVendor.Main_AddressInfo.City + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(28750) + itemVendor.Main_AddressInfo.State + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(28758) + itemVendor.Main_AddressInfo.Zip, RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_47_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_47_1), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field18) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field18), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 405
-                    If (Val(item.PX_48) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_48), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field19) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field19), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 301 + (nStep) * 1
                     If (Utility.g_strYear < 2025) Then
                         currentRectangle1.X = x + 305
-                        If (Val(item.PX_14) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_14), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                        If (Val(item.Field20) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field20), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     End If
                     currentRectangle1.X = x + 405
-                    If (Val(item.PX_110) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_110), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field21) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field21), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 326 + (nStep) * 1
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_95) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_95), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field23) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field23), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    C1PdfDocument1.DrawString(item.PX_95_sign, RFont12, Brushes.Black, currentRectangle1, sf)
+                    C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460
-                    If (Val(item.PX_106) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_106), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field24) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field24), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 338 + (nStep) * 1
                     currentRectangle1.X = x + 305
-                    If (Val(item.PX_98) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_98), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val(item.Field25) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field25), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    C1PdfDocument1.DrawString(item.PX_98_sign, RFont12, Brushes.Black, currentRectangle1, sf)
+                    C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460
-                    If (Val(item.PX_119) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.PX_119), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (Val("") > 0) Then C1PdfDocument1.DrawString(Format(Val(""), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 305 + (nStep) * 1
                     currentRectangle1.X = x + 45 + 205
-                    strMemo = IIf(item.PX_1_CHK_1 = "X", item.PX_1_1, "")
+                    strMemo = ""
                     C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 333 + (nStep) * 1
                     C1PdfDocument1.DrawString(itemVendor.VendorID, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 205
-                    strMemo = IIf(item.PX_2_CHK_1 = "X", item.PX_2_1, "")
+                    strMemo = ""
                     If (bAddY) Then C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
 
                 End If

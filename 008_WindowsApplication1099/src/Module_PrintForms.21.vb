@@ -55,7 +55,7 @@ Partial Module Module_PrintForms
                 ' stops the whole run, and the pages already drawn stay in the document.
                 Dim obj As Object = DBC1099.Main_1099.Where(Function(M) M.Id.Equals(Main_1099_Key)).First
                 If obj IsNot Nothing Then
-                    Dim strVendorId As String = obj.Main_Vendors_Id.ToString
+                    Dim strVendorId As String = obj.VendorID.ToString
                     Dim objVendor As Main_Vendors = DBC1099.Main_Vendors.Where(Function(M) M.Id.Equals(strVendorId)).First
                     If objVendor IsNot Nothing Then
                         ' i counts vendors on the current page. Reaching iTotalVendor starts a new
@@ -70,13 +70,13 @@ Partial Module Module_PrintForms
                         ' page limit above.
                         rectTitle.Y = y + 17 + gap * i 'Box A
                         rectTitle.X = x + 173
-                        strText = IIf(obj.IsCorrected, "X", "")
+                        strText = IIf(obj.Corrected, "X", "")
                         If bCorrectionFilter_1099 Then
                             C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 231
-                        strText = IIf(obj.CorrectedData, "X", "")
+                        strText = IIf(obj.Corrected, "X", "")
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
                         'Box 1099
                         rectTitle.X = x + 45
@@ -89,8 +89,8 @@ Partial Module Module_PrintForms
                         ' An amount is printed only when Val gives more than zero, so zero,
                         ' negative or non-numeric values leave the box blank. Format "0.00" turns
                         ' 1234.5 into "1234.50", with no thousands separator.
-                        If Val(obj.PaymentAmount1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount1), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 55 + gap * i
@@ -112,8 +112,8 @@ Partial Module Module_PrintForms
 
                         ' Amount 2 reuses the Y of the payer city line above.
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 110 + gap * i
@@ -121,12 +121,12 @@ Partial Module Module_PrintForms
 
                         ' Amounts 3 and 4 reuse the Y of item 8.
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -148,12 +148,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objDAL.StringDecrypt(objVendor.FederalID, g_MSGText), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -161,24 +161,22 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.VendorName, normFont, Brushes.Black, rectTitle, fmt)
                         rectTitle.X = x + 363
                         rectTitle.Y = y + 195 + gap * i
-                        ' The text shows only when IsDirectSales compares equal to the string
-                        ' "False". Any other value leaves it blank.
-                        strText = IIf(obj.IsDirectSales = "False", obj.NonDirectSales, "")
+                        strText = obj.Field1
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 225 + gap * i
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount8) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount8), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         ' When there is no second address line, Address1 goes to y + 235.
                         ' Otherwise Address1 is drawn at the Y still set for the box 8 and 9 row
@@ -199,12 +197,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.Main_AddressInfo.City + ", " + objVendor.Main_AddressInfo.State + " " + objVendor.Main_AddressInfo.Zip, normFont, Brushes.Black, rectTitle, fmt)
                         ' Amounts 10 and 11 share the Y of the vendor city line.
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 301 + gap * i
@@ -212,53 +210,52 @@ Partial Module Module_PrintForms
                         ' on the 2025 layout.
                         If Utility.g_strYear < 2025 Then
                             rectTitle.X = x + 305
-                            If Val(obj.PaymentAmount12) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount12), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                            If Val(obj.Field15) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(obj.Field15), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                             End If
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 326 + gap * i
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         ' The state number is text and is drawn as stored, without the
                         ' greater-than-zero check used for the amounts.
                         rectTitle.X = x + 405
-                        C1PdfDocument1.DrawString(obj.NameStateNumber1, normFont, Brushes.Black, rectTitle, fmt)
+                        C1PdfDocument1.DrawString(obj.Field18, normFont, Brushes.Black, rectTitle, fmt)
 
                         ' x + 505 is a third amount column, to the right of the 305 and 405
                         ' columns.
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.PaymentAmount16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 338 + gap * i
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field20), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
                         ' State tax withheld is also drawn as stored text, with no numeric check
                         ' or formatting.
-                        C1PdfDocument1.DrawString(obj.StateTaxWithheld, normFont, Brushes.Black, rectTitle, fmt)
+                        C1PdfDocument1.DrawString(obj.Field21, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.PaymentAmount19) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field23), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         ' This row (y + 305) lies between the 301 and 326 rows, in the x + 250
                         ' column.
                         rectTitle.Y = y + 305 + gap * i
                         rectTitle.X = x + 45 + 205
-                        ' NameControl1 shows only when NameControl compares equal to "False".
-                        strText = IIf(obj.NameControl = "False", obj.NameControl1, "")
+                        strText = obj.Field8
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45
@@ -266,7 +263,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.VendorID, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 205
-                        strText = IIf(obj.TransferTax = "False", obj.TransferTax1, "")
+                        strText = obj.Field22
                         ' The transfer tax text is drawn only when bERFilter_1099 is set.
                         If bERFilter_1099 Then
                             C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
@@ -276,13 +273,13 @@ Partial Module Module_PrintForms
                         ' down, and has to be kept in step with it field for field.
                         rectTitle.Y = y + 17 + gap * 1 'Box B
                         rectTitle.X = x + 173
-                        strText = IIf(obj.IsCorrected, "X", "")
+                        strText = IIf(obj.Corrected, "X", "")
                         If bCorrectionFilter_1099 Then
                             C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 231
-                        strText = IIf(obj.CorrectedData, "X", "")
+                        strText = IIf(obj.Corrected, "X", "")
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
                         'Box 1099
                         rectTitle.X = x + 45
@@ -290,8 +287,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company.Item(1), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount1), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 55 + gap * 1
@@ -311,20 +308,20 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(Utility.g_strYear.ToString, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 110 + gap * 1
                         C1PdfDocument1.DrawString(ht_company.Item(8), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -341,12 +338,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objDAL.StringDecrypt(objVendor.FederalID, g_MSGText), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -355,23 +352,23 @@ Partial Module Module_PrintForms
 
                         rectTitle.X = x + 363
                         rectTitle.Y = y + 195 + gap * 1
-                        strText = IIf(obj.IsDirectSales = "False", obj.NonDirectSales, "")
+                        strText = obj.Field1
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
 
                         rectTitle.Y = y + 225 + gap * 1
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount8) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount8), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         ' The same Address1 placement rule as on the upper copy applies.
                         If objVendor.Main_AddressInfo.Address2.Length = 0 Then
@@ -391,55 +388,55 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.Main_AddressInfo.City + ", " + objVendor.Main_AddressInfo.State + " " + objVendor.Main_AddressInfo.Zip, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 301 + gap * 1
                         If Utility.g_strYear < 2025 Then
                             rectTitle.X = x + 305
-                            If Val(obj.PaymentAmount12) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount12), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                            If Val(obj.Field15) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(obj.Field15), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                             End If
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.PaymentAmount13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 326 + gap * 1
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        C1PdfDocument1.DrawString(obj.NameStateNumber1, normFont, Brushes.Black, rectTitle, fmt)
+                        C1PdfDocument1.DrawString(obj.Field18, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.PaymentAmount16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 338 + gap * 1
                         rectTitle.X = x + 305
-                        If Val(obj.PaymentAmount17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field20), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        C1PdfDocument1.DrawString(obj.StateTaxWithheld, normFont, Brushes.Black, rectTitle, fmt)
+                        C1PdfDocument1.DrawString(obj.Field21, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.PaymentAmount19) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.PaymentAmount19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If Val(obj.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(obj.Field23), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 305 + gap * 1
                         rectTitle.X = x + 45 + 205
-                        strText = IIf(obj.NameControl = "False", obj.NameControl1, "")
+                        strText = obj.Field8
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45
@@ -447,7 +444,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.VendorID, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 205
-                        strText = IIf(obj.TransferTax = "False", obj.TransferTax1, "")
+                        strText = obj.Field22
                         If bERFilter_1099 Then
                             C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
                         End If

@@ -89,7 +89,7 @@ Partial Module Module_PrintForms
                     ' Catch below, keeping the pages drawn so far.
                     Dim Main_1099 As Object = MyDatabaseContext.Main_1099.Where(Function(a) a.Id.Equals(p_Id)).First()
                     If Main_1099 IsNot Nothing Then
-                        Dim p_VID As String = Main_1099.VID.ToString()
+                        Dim p_VID As String = Main_1099.VendorID.ToString()
                         Dim Main_Vendors = MyDatabaseContext.Main_Vendors.Where(Function(a) a.Id.Equals(p_VID)).First()
                         If Main_Vendors IsNot Nothing Then
                             ' From the second record on, cnt is 1 here. The page is closed, a new
@@ -103,12 +103,12 @@ Partial Module Module_PrintForms
                             End If
                             rc.Y = y + 17 + iSpace * cnt
                             rc.X = x + 173
-                            cAccountNumber = IIf(Main_1099.DRFYN, "DRAFT", "")
+                            cAccountNumber = Main_1099.Field1
                             If isGroup Then
                                 C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 231
-                            cAccountNumber = IIf(Main_1099.CorrectedYN, "CORRECTED", "")
+                            cAccountNumber = IIf(Main_1099.Corrected, "CORRECTED", "")
                             C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.X = x + 45
                             rc.Y = y + 45 + iSpace * cnt
@@ -161,16 +161,13 @@ Partial Module Module_PrintForms
                             ' negative values leave the box blank. With the
                             ' "###,###,###,###,###.00" mask, 1234.5 prints as "1,234.50" and 0.5
                             ' prints as ".50", with no leading zero.
-                            If IsNothing(Main_1099.Payment1) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Payment1)), 0) <= 0 Then
+                            If IsNothing(Main_1099.Field2) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Field2)), 0) <= 0 Then
                             Else
-                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Payment1)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Field2)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 470
                             rc.Y = y + 130 + iSpace * cnt
-                            ' The value of IsFATCAfilingrequirement is drawn only when
-                            ' IsFATCAfilingrequirementNEC holds the text "False". Otherwise the
-                            ' box stays blank.
-                            cAccountNumber = IIf(Main_1099.IsFATCAfilingrequirementNEC = "False", Main_1099.IsFATCAfilingrequirement, "")
+                            cAccountNumber = Main_1099.Field11
                             C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.X = x + 45
                             rc.Y = y + 140 + iSpace * cnt
@@ -188,60 +185,54 @@ Partial Module Module_PrintForms
                                 C1PdfDocument1.DrawString(Main_Vendors.Main_AddressInfo.Address2, c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 305
-                            ' Payment3 has a box only from tax year 2025 on. Earlier years never
-                            ' print it.
                             If g_strYear > 2024 Then
                                 rc.Y = y + 161 + iSpace * cnt
                                 ' Val reads only the leading numeric part of the text, so
                                 ' non-numeric text counts as 0 and is skipped.
-                                If Val(Main_1099.Payment3) > 0 Then
-                                    C1PdfDocument1.DrawString(Format(Val(Main_1099.Payment3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                If Val(Main_1099.Field3) > 0 Then
+                                    C1PdfDocument1.DrawString(Format(Val(Main_1099.Field3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                                 End If
                             End If
                             rc.X = x + 305
                             rc.Y = y + 185 + iSpace * cnt
-                            If IsNothing(Main_1099.Payment4) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Payment4)), 0) <= 0 Then
+                            If IsNothing(Main_1099.Field4) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Field4)), 0) <= 0 Then
                             Else
-                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Payment4)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Field4)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 45
                             rc.Y = y + 200 + iSpace * cnt
                             C1PdfDocument1.DrawString(Main_Vendors.Main_AddressInfo.City + ", " + Main_Vendors.Main_AddressInfo.State + "  " + Main_Vendors.Main_AddressInfo.Zip, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.Y = y + 210 + iSpace * cnt
                             rc.X = x + 305
-                            If Val(Main_1099.Payment6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Payment6), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field5) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field5), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            ' Payment7 is printed as stored, without the amount mask, unlike the
-                            ' boxes beside it.
-                            If Val(Main_1099.Payment7) > 0 Then
-                                C1PdfDocument1.DrawString(CStr(Main_1099.Payment7), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field6) > 0 Then
+                                C1PdfDocument1.DrawString(CStr(Main_1099.Field6), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.Payment15) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Payment15), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field7) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field7), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.Y = y + 220 + iSpace * cnt
                             rc.X = x + 250
-                            ' CorrectionType is chosen only when CorrectedYN is the text "True"
-                            ' and is drawn only when isSumFill is set.
-                            cAccountNumber = IIf(Main_1099.CorrectedYN = "True", Main_1099.CorrectionType, "")
+                            cAccountNumber = IIf(Main_1099.Corrected = "True", Main_1099.Corrected, "")
                             If isSumFill Then
                                 C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             End If
 
                             rc.X = x + 305
-                            If Val(Main_1099.JW_GNoPSoPay) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.JW_GNoPSoPay), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field8) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field8), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            If Val(Main_1099.JW_DirectSales) > 0 Then
-                                C1PdfDocument1.DrawString(CStr(Main_1099.JW_DirectSales), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(CStr(Main_1099.Field9), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.JW_WithheldTax) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.JW_WithheldTax), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field10), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 45
                             rc.Y = y + 220 + iSpace * cnt
@@ -256,12 +247,12 @@ Partial Module Module_PrintForms
                             rc = New RectangleF(x, y, 1000, 25)
                             rc.Y = y + 17 + iSpace * 1
                             rc.X = x + 173
-                            cAccountNumber = IIf(Main_1099.DRFYN, "DRAFT", "")
+                            cAccountNumber = Main_1099.Field1
                             If isGroup Then
                                 C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 231
-                            cAccountNumber = IIf(Main_1099.CorrectedYN, "CORRECTED", "")
+                            cAccountNumber = IIf(Main_1099.Corrected, "CORRECTED", "")
                             C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.X = x + 45
                             rc.Y = y + 45 + iSpace * 1
@@ -299,13 +290,13 @@ Partial Module Module_PrintForms
                             ' used in the first copy.
                             C1PdfDocument1.DrawString(sec.StringDecrypt(Main_Vendors.FederalID, g_MSGText), c1ft_Times12, Brushes.Black, rc, sF)
                             rc.X = x + 305
-                            If IsNothing(Main_1099.Payment1) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Payment1)), 0) <= 0 Then
+                            If IsNothing(Main_1099.Field2) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Field2)), 0) <= 0 Then
                             Else
-                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Payment1)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Field2)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 470
                             rc.Y = y + 130 + iSpace * 1
-                            cAccountNumber = IIf(Main_1099.IsFATCAfilingrequirementNEC = "False", Main_1099.IsFATCAfilingrequirement, "")
+                            cAccountNumber = Main_1099.Field11
                             C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.X = x + 45
                             rc.Y = y + 140 + iSpace * 1
@@ -323,50 +314,50 @@ Partial Module Module_PrintForms
                             rc.X = x + 305
                             If g_strYear > 2024 Then
                                 rc.Y = y + 161 + iSpace * 1
-                                If Val(Main_1099.Payment3) > 0 Then
-                                    C1PdfDocument1.DrawString(Format(Val(Main_1099.Payment3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                If Val(Main_1099.Field3) > 0 Then
+                                    C1PdfDocument1.DrawString(Format(Val(Main_1099.Field3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                                 End If
                             End If
                             rc.X = x + 305
                             rc.Y = y + 185 + iSpace * 1
-                            If IsNothing(Main_1099.Payment4) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Payment4)), 0) <= 0 Then
+                            If IsNothing(Main_1099.Field4) OrElse Decimal.Compare(ToDecimal(CStr(Main_1099.Field4)), 0) <= 0 Then
                             Else
-                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Payment4)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                C1PdfDocument1.DrawString(Format(ToDecimal(CStr(Main_1099.Field4)), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 45
                             rc.Y = y + 200 + iSpace * 1
                             C1PdfDocument1.DrawString(Main_Vendors.Main_AddressInfo.City + ", " + Main_Vendors.Main_AddressInfo.State + "  " + Main_Vendors.Main_AddressInfo.Zip, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.Y = y + 210 + iSpace * 1
                             rc.X = x + 305
-                            If Val(Main_1099.Payment6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Payment6), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field5) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field5), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            If Val(Main_1099.Payment7) > 0 Then
-                                C1PdfDocument1.DrawString(CStr(Main_1099.Payment7), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field6) > 0 Then
+                                C1PdfDocument1.DrawString(CStr(Main_1099.Field6), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.Payment15) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Payment15), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field7) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field7), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.Y = y + 220 + iSpace * 1
                             rc.X = x + 250
-                            cAccountNumber = IIf(Main_1099.CorrectedYN = "True", Main_1099.CorrectionType, "")
+                            cAccountNumber = IIf(Main_1099.Corrected = "True", Main_1099.Corrected, "")
                             If isSumFill Then
                                 C1PdfDocument1.DrawString(cAccountNumber, c1ft_Times12, Brushes.Black, rc, sF)
                             End If
 
                             rc.X = x + 305
-                            If Val(Main_1099.JW_GNoPSoPay) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.JW_GNoPSoPay), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field8) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field8), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            If Val(Main_1099.JW_DirectSales) > 0 Then
-                                C1PdfDocument1.DrawString(CStr(Main_1099.JW_DirectSales), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(CStr(Main_1099.Field9), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.JW_WithheldTax) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.JW_WithheldTax), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If Val(Main_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field10), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 45
                             rc.Y = y + 220 + iSpace * 1

@@ -87,12 +87,12 @@ Partial Module Module_PrintForms
                         ' line sits at 0 + 17 + 396 = 413.
                         ResultRect.Y = y + 17 + (ResultRowHeight * ROWindColumnsPerPage)
                         ResultRect.X = x + 173
-                        tempStr = IIf(fData.SSN, "X", "")
+                        tempStr = fData.Field1
                         ' The SSN mark is drawn only for copies B and C and the plain layout. The
                         ' EIN mark is always drawn.
                         If UseFooter Then C1PdfDocument1.DrawString(tempStr, normalFont, Brushes.Black, ResultRect, stringFormat)
                         ResultRect.X = x + 231
-                        tempStr = IIf(fData.EIN, "X", "")
+                        tempStr = fData.Field10
                         C1PdfDocument1.DrawString(tempStr, normalFont, Brushes.Black, ResultRect, stringFormat)
 
                         ResultRect.X = x + 45
@@ -120,7 +120,7 @@ Partial Module Module_PrintForms
                         ' Amounts are printed only when positive. Val turns non-numeric text into
                         ' 0, so such text leaves the box blank. Example: 1234.5 prints as
                         ' "1234.50".
-                        If Val(fData.Amt4) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt4), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                        If Val(fData.Field2) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field2), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                         ResultRect.X = x + 45
                         ResultRect.Y = y + 160 + (ResultRowHeight * ROWindColumnsPerPage)
@@ -138,7 +138,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(data.Main_AddressInfo.Address1, normalFont, Brushes.Black, ResultRect, stringFormat)
 
                         ResultRect.X = x + 305
-                        If Val(fData.Amt1) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt1), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                        If Val(fData.Field3) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field3), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                         ResultRect.X = x + 45
                         ResultRect.Y = y + 235 + (ResultRowHeight * ROWindColumnsPerPage)
@@ -154,53 +154,51 @@ Partial Module Module_PrintForms
 
 
                         ' The account text is left blank when FATCA is set.
-                        tempStr = IIf(fData.FATCA = False, fData.Acct2, "")
+                        tempStr = ""
                         ResultRect.X = x + 45 + 208
                         C1PdfDocument1.DrawString(tempStr, normalFont, Brushes.Black, ResultRect, stringFormat)
-                        ' Copy B puts its last two rows at 335 and 350 and fills Amt16 to Amt18 in
-                        ' the bottom row. Other copies use 328 and 342 with Amt10 to Amt12.
                         If g_My1099Copy = "B" Then
                             ResultRect.Y = y + 335 + (ResultRowHeight * ROWindColumnsPerPage)
                             ResultRect.X = x + 45 + 208
-                            tempStr = IIf(fData.PR = False, fData.F2575SSP, "")
+                            tempStr = ""
                             C1PdfDocument1.DrawString(tempStr, normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.X = x + 305
-                            If Val(fData.Amt2) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt2), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field4) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field4), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.X = x + 405
-                            If Val(fData.Amt5) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field5) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 505
-                            If Val(fData.Amt7) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt7), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field6) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field6), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.Y = y + 350 + (ResultRowHeight * ROWindColumnsPerPage)
                             ResultRect.X = x + 305
-                            If Val(fData.Amt16) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt16), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field7) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field7), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 405
-                            If Val(fData.Amt17) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt17), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field8) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field8), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 505
-                            If Val(fData.Amt18) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt18), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field9) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field9), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                         Else
                             ResultRect.Y = y + 328 + (ResultRowHeight * ROWindColumnsPerPage)
                             ResultRect.X = x + 45 + 208
-                            tempStr = IIf(fData.PR = False, fData.F2575SSP, "")
+                            tempStr = ""
                             ' Within this branch UseHeader is true only for the plain layout, so
                             ' the image copies leave this field blank.
                             If UseHeader Then C1PdfDocument1.DrawString(tempStr, normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.X = x + 305
-                            If Val(fData.Amt2) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt2), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field4) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field4), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 405
-                            If Val(fData.Amt5) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field5) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 505
-                            If Val(fData.Amt7) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt7), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val(fData.Field6) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field6), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.Y = y + 342 + (ResultRowHeight * ROWindColumnsPerPage)
                             ResultRect.X = x + 305
-                            If Val(fData.Amt10) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt10), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val("") > 0.0 Then C1PdfDocument1.DrawString(Format(Val(""), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 405
-                            If Val(fData.Amt11) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt11), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val("") > 0.0 Then C1PdfDocument1.DrawString(Format(Val(""), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 505
-                            If Val(fData.Amt12) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Amt12), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If Val("") > 0.0 Then C1PdfDocument1.DrawString(Format(Val(""), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                         End If
                     End If
                     ' The slot counter advances once per matched Main_1099 row. This keeps every

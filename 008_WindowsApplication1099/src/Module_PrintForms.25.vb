@@ -43,8 +43,6 @@ Partial Module Module_PrintForms
                     bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_c_21.GetHbitmap())
             End Select
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
-            ' ShowCheckBoxes gates the TransactionReportingAgent box at x + 173; Show1Only gates
-            ' the state check at x + 251 near the bottom. Copy C turns on both.
             ShowCheckBoxes = True
             Show1Only = True
 
@@ -126,13 +124,13 @@ Partial Module Module_PrintForms
                         ' on the second.
                         Rec.Y = CInt(y + 17 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 173)
-                        HtmlTextLeft = IIf(mainRecord.TransactionReportingAgent, "X", "")
+                        HtmlTextLeft = mainRecord.Field1
                         If ShowCheckBoxes Then
                             C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.X = CInt(x + 231)
-                        HtmlTextLeft = IIf(mainRecord.CorrectedReturn, "X", "")
+                        HtmlTextLeft = IIf(mainRecord.Corrected, "X", "")
 
                         ' The corrected mark is drawn on every copy, unlike the box above it.
                         C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
@@ -147,8 +145,8 @@ Partial Module Module_PrintForms
                         Rec.Y = CInt(y + 52 + (PrintRowSpacing * offSet))
                         ' Val yields 0 for blank or non-numeric text, so empty, zero and negative
                         ' amounts leave the box empty; the same rule holds for every amount below.
-                        If Val(mainRecord.CorrectedDateOfPayment) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.CorrectedDateOfPayment), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Corrected) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Corrected), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 55 + (PrintRowSpacing * offSet))
@@ -175,31 +173,31 @@ Partial Module Module_PrintForms
 
                         Rec.X = CInt(x + 305)
                         Rec.Y = CInt(y + 87 + (PrintRowSpacing * offSet))
-                        If Val(mainRecord.NonTaxablePriorDistributions) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.NonTaxablePriorDistributions), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field2), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 112 + (PrintRowSpacing * offSet))
 
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.NONTAXABLEDistribution) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.NONTAXABLEDistribution), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field3), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.FederalIncometaxcrefunded) > 0 Then
+                        If Val(mainRecord.Field4) > 0 Then
 
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.FederalIncometaxcrefunded), ""), textFont, Brushes.Black, Rec, sf)
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field4), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 136 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.InvestmentExpenses) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.InvestmentExpenses), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field5), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Foreigntaxpaid) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Foreigntaxpaid), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field6), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 160 + (PrintRowSpacing * offSet))
@@ -210,21 +208,21 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(clsSecurity.StringDecrypt(vendorName.FederalID, g_MSGText), textFont, Brushes.Black, Rec, sf)
 
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Foreigncountry) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Foreigncountry), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field7), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Noncashliquidationdistributions) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Noncashliquidationdistributions), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field8) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field8), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 185 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.ExemptinteresteDividendsPR) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.ExemptinteresteDividendsPR), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field9), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.SpecifiedPrivateactivitybondinterest) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.SpecifiedPrivateactivitybondinterest), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field10), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.X = CInt(x + 45)
@@ -234,12 +232,12 @@ Partial Module Module_PrintForms
 
                         Rec.Y = CInt(y + 208 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Fishpurchase) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Fishpurchase), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field11), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Cashliquidationdistributions) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Cashliquidationdistributions), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field12) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field12), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 220 + (PrintRowSpacing * offSet))
 
@@ -261,14 +259,12 @@ Partial Module Module_PrintForms
 
                         Rec.Y = CInt(y + 245 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Unrealizedgainsl1550portion) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Unrealizedgainsl1550portion), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field13), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        ' SectionD is drawn as its stored text, not passed through Val and Format
-                        ' like the other amounts.
-                        If Val(mainRecord.SectionD) > 0.0 Then
-                            C1PdfDocument1.DrawString(mainRecord.SectionD, textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field14) > 0.0 Then
+                            C1PdfDocument1.DrawString(mainRecord.Field14, textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 268 + (PrintRowSpacing * offSet))
@@ -277,46 +273,44 @@ Partial Module Module_PrintForms
                             vendorName.Main_AddressInfo.State + " " +
                             vendorName.Main_AddressInfo.Zip, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.NetSection199ADiv) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.NetSection199ADiv), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field15) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field15), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.SectionF) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.SectionF), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field16) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field16), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.Y = CInt(y + 303 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 251)
                         ' The FATCA box shows the stored text itself, and only when it is exactly
                         ' "True".
-                        HtmlTextLeft = IIf(mainRecord.FatcaFilingRequirement = "True",
-                                                   mainRecord.FatcaFilingRequirement, "")
+                        HtmlTextLeft = mainRecord.Field23
                         C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Investmentoilandgasincome) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Investmentoilandgasincome), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field17), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.TaxesonanICGC) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.TaxesonanICGC), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field18), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 325 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 285)
-                        C1PdfDocument1.DrawString(mainRecord.Primary1, textFont, Brushes.Black, Rec, sf)
+                        C1PdfDocument1.DrawString(mainRecord.Field19, textFont, Brushes.Black, Rec, sf)
 
                         Rec.X = CInt(x + 320)
-                        C1PdfDocument1.DrawString(mainRecord.Primary2, textFont, Brushes.Black, Rec, sf)
+                        C1PdfDocument1.DrawString(mainRecord.Field20, textFont, Brushes.Black, Rec, sf)
 
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Stateincometaxwithheld) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Stateincometaxwithheld), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field21) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field21), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 328 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 251)
                         ' This state check prints only when Show1Only is set.
-                        HtmlTextLeft = IIf(mainRecord.StatesampleFirstCheck = "True",
-                                                   mainRecord.StatesampleFirstCheck, "")
+                        HtmlTextLeft = ""
                         If Show1Only Then
                             C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
                         End If
@@ -324,12 +318,12 @@ Partial Module Module_PrintForms
                         Rec.Y = CInt(y + 340 + (PrintRowSpacing * offSet))
                         C1PdfDocument1.DrawString(vendorName.VendorID, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 285)
-                        C1PdfDocument1.DrawString(mainRecord.Secondary1, textFont, Brushes.Black, Rec, sf)
+                        C1PdfDocument1.DrawString(mainRecord.Field22, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 320)
-                        C1PdfDocument1.DrawString(mainRecord.Secondary2, textFont, Brushes.Black, Rec, sf)
+                        C1PdfDocument1.DrawString(mainRecord.Field24, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.StateNumber) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.StateNumber), ""), textFont, Brushes.Black, Rec, sf)
+                        If Val(mainRecord.Field25) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field25), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                     End If
                     ' offSet advances once per form, moving the next one down by PrintRowSpacing

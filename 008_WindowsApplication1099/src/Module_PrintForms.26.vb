@@ -46,8 +46,6 @@ Partial Module Module_PrintForms
                         g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_c_23.GetHbitmap())
                 End Select
                 C1PdfDocument1.DrawImage(g_improved_image, C1PdfDocument1.PageRectangle)
-                ' box8begins controls the text drawn in the Amount9/Amount10 position below.
-                ' no_box_borders controls the corrected-return mark.
                 box8begins = True
                 no_box_borders = True
             Case Fonts.GetString(34930)
@@ -99,7 +97,7 @@ Partial Module Module_PrintForms
                     Dim obj As Object = (From q In g_dbcontext.Main_1099
                     Where q.Id.Equals(intrust_id)).First
                     If Not obj Is Nothing Then
-                        Dim vendor_key As String = obj.Vendor_ID.ToString
+                        Dim vendor_key As String = obj.VendorID.ToString
                         Dim v_obj As Main_Vendors = (From q In g_dbcontext.Main_Vendors
                         Where q.Id.Equals(vendor_key)).First
                         If Not v_obj Is Nothing Then
@@ -118,14 +116,14 @@ Partial Module Module_PrintForms
                             g_rect.Y = y + 17 + row_height * g_intrust_id
                             g_rect.X = x + 173
 
-                            strtext = IIf(obj.CorrectedReturn, Fonts.GetString(35044), "")
+                            strtext = IIf(obj.Corrected, Fonts.GetString(35044), "")
                             ' The corrected mark is drawn only for copies that set no_box_borders.
                             ' The void mark below is drawn for every copy.
                             If no_box_borders Then C1PdfDocument1.DrawString(strtext, g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 231
 
-                            strtext = IIf(obj.VoidReturn, Fonts.GetString(35072), "")
+                            strtext = IIf(obj.Void, Fonts.GetString(35072), "")
                             C1PdfDocument1.DrawString(strtext, g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 45
@@ -136,7 +134,7 @@ Partial Module Module_PrintForms
                             g_rect.Y = y + 52 + row_height * g_intrust_id
                             ' An amount is drawn only when Val gives a number above zero. Zero,
                             ' negative, blank or non-numeric values leave the box empty.
-                            If Val(obj.Amount1) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount1), Fonts.GetString(35110)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field1) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field1), Fonts.GetString(35110)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 45
                             g_rect.Y = y + 55 + row_height * g_intrust_id
@@ -156,7 +154,7 @@ Partial Module Module_PrintForms
 
                             g_rect.X = x + 305
                             g_rect.Y = y + 110 + row_height * g_intrust_id
-                            If Val(obj.Amount2) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount2), Fonts.GetString(35162)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field2), Fonts.GetString(35162)), g_font1, Brushes.Black, g_rect, style)
                             ' Only tax years after 2018 get a year mark. After 2023 the full year
                             ' goes at x + 405. For 2019 to 2023 only the last two digits go there,
                             ' in the small font, except for one copy. For example, Mid of 2022
@@ -175,14 +173,13 @@ Partial Module Module_PrintForms
                             End If
 
                             g_rect.X = x + 45
-                            ' This Y is used by the Amount3 and Amount4 boxes that follow.
                             g_rect.Y = y + 133 + row_height * g_intrust_id
 
                             g_rect.X = x + 305
-                            If Val(obj.Amount3) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount3), Fonts.GetString(35238)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field3), Fonts.GetString(35238)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 405
-                            If Val(obj.Amount4) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount4), Fonts.GetString(35276)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field4), Fonts.GetString(35276)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 45
                             g_rect.Y = y + 160 + row_height * g_intrust_id
@@ -193,10 +190,10 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(main_sec2.StringDecrypt(v_obj.FederalID, g_MSGText), g_font1, Brushes.Black, g_rect, style)
                             g_rect.X = x + 305
                             g_rect.Y = y + 168 + row_height * g_intrust_id
-                            If Val(obj.Amount5) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount5), Fonts.GetString(35314)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field5), Fonts.GetString(35314)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 405
-                            If Val(obj.Amount14) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount14), Fonts.GetString(35352)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field6), Fonts.GetString(35352)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 45
                             g_rect.Y = y + 193 + row_height * g_intrust_id
@@ -205,13 +202,13 @@ Partial Module Module_PrintForms
                             g_rect.X = x + 305
                             ' These three values are drawn as raw strings without the Val check,
                             ' so they print even when empty or zero.
-                            C1PdfDocument1.DrawString(CStr(obj.Amount20), g_font1, Brushes.Black, g_rect, style)
+                            C1PdfDocument1.DrawString(CStr(obj.Field7), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.Y = y + 203 + row_height * g_intrust_id
-                            C1PdfDocument1.DrawString(CStr(obj.Amount16), g_font1, Brushes.Black, g_rect, style)
+                            C1PdfDocument1.DrawString(CStr(obj.Field8), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.Y = y + 213 + row_height * g_intrust_id
-                            C1PdfDocument1.DrawString(CStr(obj.Amount13), g_font1, Brushes.Black, g_rect, style)
+                            C1PdfDocument1.DrawString(CStr(obj.Field9), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.Y = y + 225 + row_height * g_intrust_id
                             ' A one-line address drops to y + 235. A two-line address uses y + 225
@@ -231,47 +228,40 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(v_obj.Main_AddressInfo.City & Fonts.GetString(35406) & v_obj.Main_AddressInfo.State & Fonts.GetString(35414) & v_obj.Main_AddressInfo.Zip, g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 305
-                            If Val(obj.Amount6) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount6), Fonts.GetString(35456)), g_font1, Brushes.Black, g_rect, style)
-                            ' The boxes on the y + 303 line differ by tax year. After 2016 the
-                            ' text depends on Amount10 and the boxes show Amount13 and Amount14.
-                            ' Earlier years test Amount7 and show Amount12 and Amount13.
+                            If Val(obj.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field10), Fonts.GetString(35456)), g_font1, Brushes.Black, g_rect, style)
                             If g_strYear > 2016 Then
                                 g_rect.X = x + 405
-                                If Val(obj.Amount16) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount16), Fonts.GetString(35498)), g_font1, Brushes.Black, g_rect, style)
+                                If Val(obj.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field8), Fonts.GetString(35498)), g_font1, Brushes.Black, g_rect, style)
 
                                 g_rect.Y = y + 303 + row_height * g_intrust_id
-                                ' Amount8 is shown here only when Amount10 equals one fixed
-                                ' string. Otherwise the position stays blank.
-                                strtext = IIf(obj.Amount10 = Fonts.GetString(35522), obj.Amount8, "")
+                                strtext = obj.Field18
                                 g_rect.X = x + 255
                                 C1PdfDocument1.DrawString(strtext, g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 305
-                                If Val(obj.Amount13) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount13), Fonts.GetString(35582)), g_font1, Brushes.Black, g_rect, style)
+                                If Val(obj.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field9), Fonts.GetString(35582)), g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 405
-                                If Val(obj.Amount14) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount14), Fonts.GetString(35624)), g_font1, Brushes.Black, g_rect, style)
+                                If Val(obj.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field6), Fonts.GetString(35624)), g_font1, Brushes.Black, g_rect, style)
                             Else
                                 g_rect.Y = y + 303 + row_height * g_intrust_id
-                                strtext = IIf(obj.Amount7 = Fonts.GetString(35648), obj.Amount8, "")
+                                strtext = obj.Field19
                                 g_rect.X = x + 255
                                 C1PdfDocument1.DrawString(strtext, g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 305
-                                If Val(obj.Amount12) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount12), Fonts.GetString(35708)), g_font1, Brushes.Black, g_rect, style)
+                                If Val(obj.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field11), Fonts.GetString(35708)), g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 405
-                                If Val(obj.Amount13) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount13), Fonts.GetString(35750)), g_font1, Brushes.Black, g_rect, style)
+                                If Val(obj.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field9), Fonts.GetString(35750)), g_font1, Brushes.Black, g_rect, style)
                             End If
 
                             g_rect.Y = y + 325 + row_height * g_intrust_id
                             g_rect.X = x + 285
-                            C1PdfDocument1.DrawString(CStr(obj.Amount7), g_font1, Brushes.Black, g_rect, style)
+                            C1PdfDocument1.DrawString(CStr(obj.Field12), g_font1, Brushes.Black, g_rect, style)
                             g_rect.X = x + 315
-                            C1PdfDocument1.DrawString(CStr(obj.Amount7A), g_font1, Brushes.Black, g_rect, style)
+                            C1PdfDocument1.DrawString(CStr(obj.Field13), g_font1, Brushes.Black, g_rect, style)
                             g_rect.X = x + 410
-                            If Val(obj.Amount8) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount8), Fonts.GetString(35828)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field14) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field14), Fonts.GetString(35828)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.Y = y + 328 + row_height * g_intrust_id
-                            ' Amount10 is shown only when Amount9 equals one fixed string, and
-                            ' only for copies that set box8begins.
-                            strtext = IIf(obj.Amount9 = Fonts.GetString(35852), obj.Amount10, "")
+                            strtext = ""
                             g_rect.X = x + 255
                             If box8begins Then C1PdfDocument1.DrawString(strtext, g_font1, Brushes.Black, g_rect, style)
 
@@ -281,13 +271,13 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(v_obj.VendorID, g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 285
-                            C1PdfDocument1.DrawString(CStr(obj.Amount17), g_font1, Brushes.Black, g_rect, style)
+                            C1PdfDocument1.DrawString(CStr(obj.Field15), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 315
-                            C1PdfDocument1.DrawString(CStr(obj.Amount17A), g_font1, Brushes.Black, g_rect, style)
+                            C1PdfDocument1.DrawString(CStr(obj.Field16), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 410
-                            If Val(obj.Amount11) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Amount11), Fonts.GetString(35948)), g_font1, Brushes.Black, g_rect, style)
+                            If Val(obj.Field17) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field17), Fonts.GetString(35948)), g_font1, Brushes.Black, g_rect, style)
                         End If
                         ' The slot counter advances only after a record is found, so two forms are
                         ' placed per page.

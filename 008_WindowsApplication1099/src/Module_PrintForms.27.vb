@@ -27,9 +27,9 @@ Partial Module Module_PrintForms
         Dim my_copy = g_My1099Copy
         If my_copy = "Page1" Then
             ' Background images are read from a per-year folder, for example
-            ' g_strReportingImagePath & "2026\B1.jpg".
+            ' g_strReportingImagePath & "2026/B1.jpg".
             If g_strYear = 2026 Then
-                m_image_background = Image.FromFile(g_strReportingImagePath & "2026\B1.jpg")
+                m_image_background = Image.FromFile(g_strReportingImagePath & "2026/B1.jpg")
             End If
             ' Only the first page's background is drawn here. Later pages redraw it when the loop
             ' starts a new page.
@@ -38,7 +38,7 @@ Partial Module Module_PrintForms
 
         ElseIf my_copy = "Page2" Then
             If g_strYear = 2026 Then
-                m_image_background = Image.FromFile(g_strReportingImagePath & "2026\B2.jpg")
+                m_image_background = Image.FromFile(g_strReportingImagePath & "2026/B2.jpg")
             End If
             C1PdfDocument1.DrawImage(m_image_background, C1PdfDocument1.PageRectangle)
             ' Page2 is the only image copy that also prints the corrected checkbox.
@@ -46,7 +46,7 @@ Partial Module Module_PrintForms
 
         ElseIf my_copy = "Page3" Then
             If g_strYear = 2026 Then
-                m_image_background = Image.FromFile(g_strReportingImagePath & "2026\B3.jpg")
+                m_image_background = Image.FromFile(g_strReportingImagePath & "2026/B3.jpg")
             End If
             C1PdfDocument1.DrawImage(m_image_background, C1PdfDocument1.PageRectangle)
 
@@ -87,10 +87,10 @@ Partial Module Module_PrintForms
 
 
                 If (Not m_main_1099 Is Nothing) Then
-                    Dim m_FEC_Int As String = m_main_1099.FEC_Int.ToString
+                    Dim m_FEC_Int As String = m_main_1099.VendorID.ToString
                     Dim FirstName_LastName = String.Empty
                     Dim MiddleInit = String.Empty
-                    ' The vendor is found through FEC_Int converted to a string. As with the query
+                    ' The vendor is found through VendorID converted to a string. As with the query
                     ' above, a missing vendor ends the whole run through the Catch.
                     Dim m_Main_Vendors = WindowsApplication1_db.Main_Vendors.Where(Function(a) a.Id.Equals(m_FEC_Int)).First
                     If (Not m_Main_Vendors Is Nothing) Then
@@ -110,14 +110,14 @@ Partial Module Module_PrintForms
                         ' y + 17 for the first form and at y + 413 for the second.
                         PageRectangle.Y = y + 17 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 173
-                        Print_String = IIf(m_main_1099.WhetherCorrected, "X", "")
+                        Print_String = IIf(m_main_1099.Corrected, "X", "")
                         ' The corrected mark appears only on the copies that set m_Double_Copy
                         ' (Page2 and the no-background layout).
                         If m_Double_Copy Then C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
 
                         PageRectangle.X = x + 230
-                        Print_String = IIf(m_main_1099.WhetherOID, "X", "")
+                        Print_String = m_main_1099.Field7
                         C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         PageRectangle.X = x + 45
@@ -129,7 +129,7 @@ Partial Module Module_PrintForms
 
                         PageRectangle.Y = y + 55 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 305
-                        C1PdfDocument1.DrawString(m_main_1099.Rec_ID, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field2, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         ' FirstName_LastName and MiddleInit start empty for each form. The call
                         ' receives both together with two company lines, and whatever it leaves in
@@ -149,7 +149,7 @@ Partial Module Module_PrintForms
 
                         PageRectangle.Y = y + 85 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 305
-                        C1PdfDocument1.DrawString(m_main_1099.Payer_RTIN, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field3, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         PageRectangle.X = x + 45
                         PageRectangle.Y = y + 100 + m_y_space * m_Index_for_1099_Print
@@ -161,11 +161,11 @@ Partial Module Module_PrintForms
                         'Debtor's Telephone No.
                         PageRectangle.X = x + 305
                         PageRectangle.Y = y + 110 + m_y_space * m_Index_for_1099_Print
-                        C1PdfDocument1.DrawString(m_main_1099.Telephone_No, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field4, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         'Account On Which Debtor Held Property
                         PageRectangle.X = x + 405
-                        C1PdfDocument1.DrawString(m_main_1099.Account_No, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field5, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         PageRectangle.X = x + 45
                         PageRectangle.Y = y + 125 + m_y_space * m_Index_for_1099_Print
@@ -180,16 +180,16 @@ Partial Module Module_PrintForms
                         PageRectangle.X = x + 305
                         ' Val reads only the leading numeric part of the text, so a value that
                         ' does not start with a digit gives 0 and the box stays blank.
-                        If Val(m_main_1099.Date_Cancellation) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Date_Cancellation), "YYYY"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Val(m_main_1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field6), "YYYY"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '2. CUSIP Number 
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.CUSIP_Number) > 0 Then
+                        If Val(m_main_1099.Field9) > 0 Then
                             ' The CUSIP is left-padded with zeros to nine digits, for example
                             ' 12345 prints as 000012345.
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.CUSIP_Number), "000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field9), "000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         PageRectangle.X = x + 45
@@ -208,16 +208,16 @@ Partial Module Module_PrintForms
 
                         ' Shares are drawn as stored, without the number formatting used for the
                         ' amounts.
-                        C1PdfDocument1.DrawString(m_main_1099.Shares_Nonrestricted, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field10, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
 
                         '5. Aggregate Amount Realized Upon the Deemed Distribution and Retirement of Shares
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.Realized_By_Shares) > 0 Then
+                        If Val(m_main_1099.Field11) > 0 Then
                             ' Amounts print with thousands separators and two decimals, for
                             ' example 1234.5 prints as 1,234.50. Zero and negative values leave
                             ' the box blank.
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Realized_By_Shares), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field11), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         'Recipient's name
@@ -233,53 +233,53 @@ Partial Module Module_PrintForms
                             ' Each amount prints only when its Is_ flag holds the text "False".
                             ' Any other flag value leaves the box blank. IIf evaluates both
                             ' branches, so the amount is read either way.
-                            Print_String = IIf(m_main_1099.Is_Cash_Distribution = "False", m_main_1099.Cash_Distribution, "")
+                            Print_String = m_main_1099.Field8
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                             PageRectangle.X = x + 368
                             PageRectangle.Y = y + 184 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_Noncash_Distribution = "False", m_main_1099.Noncash_Distribution, "")
+                            Print_String = m_main_1099.Field18
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                             '7. Capital Gain Distributions 'Long Term Capital Gain Distribution (put in here)
                             PageRectangle.X = x + 469
-                            Print_String = IIf(m_main_1099.Is_Long_Term_Gain_Distribution = "False", m_main_1099.Long_Term_Gain_Distribution, "")
+                            Print_String = m_main_1099.Field19
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
 
                             PageRectangle.X = x + 368
                             PageRectangle.Y = y + 195 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_Shortterm_Gain_Loss = "False", m_main_1099.Shortterm_Gain_Loss, "")
+                            Print_String = m_main_1099.Field20
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                             PageRectangle.X = x + 469
-                            Print_String = IIf(m_main_1099.Is_Federal_Income_Withheld = "False", m_main_1099.Federal_Income_Withheld, "")
+                            Print_String = m_main_1099.Field21
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         Else
                             '6. Aggregate Cash Distribution
                             PageRectangle.X = x + 365
                             PageRectangle.Y = y + 175 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_Cash_Distribution = "False", m_main_1099.Cash_Distribution, "")
+                            Print_String = m_main_1099.Field8
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                             PageRectangle.X = x + 365
                             PageRectangle.Y = y + 185 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_Noncash_Distribution = "False", m_main_1099.Noncash_Distribution, "")
+                            Print_String = m_main_1099.Field18
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                             '7. Capital Gain Distributions 'Long Term Capital Gain Distribution (put in here)
                             PageRectangle.X = x + 465
                             PageRectangle.Y = y + 185 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_Long_Term_Gain_Distribution = "False", m_main_1099.Long_Term_Gain_Distribution, "")
+                            Print_String = m_main_1099.Field19
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                             PageRectangle.X = x + 365
                             PageRectangle.Y = y + 197 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_Shortterm_Gain_Loss = "False", m_main_1099.Shortterm_Gain_Loss, "")
+                            Print_String = m_main_1099.Field20
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                             PageRectangle.X = x + 465
-                            Print_String = IIf(m_main_1099.Is_Federal_Income_Withheld = "False", m_main_1099.Federal_Income_Withheld, "")
+                            Print_String = m_main_1099.Field21
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
@@ -295,14 +295,14 @@ Partial Module Module_PrintForms
 
                         PageRectangle.Y = y + 220 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 305
-                        If Val(m_main_1099.State_ID_No) > 0 Then
+                        If Val(m_main_1099.Field12) > 0 Then
                             ' The state ID number is left-padded to twelve digits, for example
                             ' 4567 prints as 000000004567.
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.State_ID_No), "000000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field12), "000000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         PageRectangle.X = x + 460
-                        Print_String = IIf(m_main_1099.Allocation_Number = "False", m_main_1099.Allocation_Number, "")
+                        Print_String = m_main_1099.Field22
                         C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         'City, state, and ZIP code)
@@ -315,12 +315,12 @@ Partial Module Module_PrintForms
                         If m_1099b_Page2 = True Then
                             PageRectangle.X = x + 368
                             PageRectangle.Y = y + 243 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_State_Tax_Paid = "False", m_main_1099.State_Tax_Paid, "")
+                            Print_String = m_main_1099.Field23
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         Else
                             PageRectangle.X = x + 365
                             PageRectangle.Y = y + 245 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.Is_State_Tax_Paid = "False", m_main_1099.State_Tax_Paid, "")
+                            Print_String = m_main_1099.Field23
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
@@ -337,19 +337,19 @@ Partial Module Module_PrintForms
 
                             PageRectangle.Y = y + 255 + m_y_space * m_Index_for_1099_Print
                             PageRectangle.X = x + 368
-                            Print_String = IIf(m_main_1099.Is_Federal_Tax_Paid = "False", m_main_1099.Federal_Tax_Paid, "")
+                            Print_String = m_main_1099.Field30
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         Else
                             PageRectangle.Y = y + 257 + m_y_space * m_Index_for_1099_Print
                             PageRectangle.X = x + 365
-                            Print_String = IIf(m_main_1099.Is_Federal_Tax_Paid = "False", m_main_1099.Federal_Tax_Paid, "")
+                            Print_String = m_main_1099.Field30
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
 
                         PageRectangle.Y = y + 257 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 460
-                        Print_String = IIf(m_main_1099.Vendor_State_Id = "False", m_main_1099.Vendor_State_Id, "")
+                        Print_String = IIf("" = "False", "", "")
                         C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         PageRectangle.X = x + 45
@@ -362,14 +362,14 @@ Partial Module Module_PrintForms
                             PageRectangle.Y = y + 280 + m_y_space * m_Index_for_1099_Print
                             PageRectangle.X = x + 257
                             'Id_No = 10. Fourth digits for Vendor ID
-                            Print_String = IIf(m_main_1099.Vendor_Id_No = "False", m_main_1099.Vendor_Id_No, "")
+                            Print_String = IIf("" = "False", "", "")
                             If m_1099b_Page1 Then C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         Else
 
                             PageRectangle.Y = y + 286 + m_y_space * m_Index_for_1099_Print
                             PageRectangle.X = x + 253
                             'Id_No = 10. Fourth digits for Vendor ID
-                            Print_String = IIf(m_main_1099.Vendor_Id_No = "False", m_main_1099.Vendor_Id_No, "")
+                            Print_String = IIf("" = "False", "", "")
                             If m_1099b_Page1 Then C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
@@ -377,78 +377,78 @@ Partial Module Module_PrintForms
                         PageRectangle.X = x + 305
                         ' Math.Abs lets a negative amount print here too, with a leading minus.
                         ' The box at x + 405 below takes only positive values.
-                        If Math.Abs(Val(m_main_1099.WhetherConsumptionTaxPaid)) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.WhetherConsumptionTaxPaid), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Math.Abs(Val(m_main_1099.Field13)) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field13), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '12. Amount In Local Currency
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.WhetherConsumptionTaxPaid) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.WhetherConsumptionTaxPaid), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Val(m_main_1099.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field13), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '14. State: 
                         PageRectangle.Y = y + 301 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 45
-                        C1PdfDocument1.DrawString(m_main_1099.State, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field14, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         '15. State Identification Number
                         If m_1099b_Page2 = True Then
                             PageRectangle.X = x + 262
                             PageRectangle.Y = y + 304 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.State_No = "False", m_main_1099.State_No, "")
+                            Print_String = m_main_1099.Field31
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         Else
                             PageRectangle.X = x + 258
                             PageRectangle.Y = y + 306 + m_y_space * m_Index_for_1099_Print
-                            Print_String = IIf(m_main_1099.State_No = "False", m_main_1099.State_No, "")
+                            Print_String = m_main_1099.Field31
                             C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '16. State Tax Withheld
                         PageRectangle.Y = y + 316 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 305
-                        If Val(m_main_1099.State_Tax_Withheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.State_Tax_Withheld), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Val(m_main_1099.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field15), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         End If
 
                         '17. State Income
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.State_Income) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.State_Income), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Val(m_main_1099.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field16), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         ' 18. Local Identification Number:
                         PageRectangle.Y = y + 328 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 45
-                        C1PdfDocument1.DrawString(m_main_1099.Local_Id_No, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field17, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         '19. Local Tax Withheld 
                         PageRectangle.X = x + 115
                         ' The local tax withheld is drawn as stored text, without the amount
                         ' formatting or the zero check used by the neighbouring boxes.
-                        C1PdfDocument1.DrawString(m_main_1099.Local_Tax_Withheld, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field24, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         '20. Local Income
                         PageRectangle.X = x + 205
-                        If Val(m_main_1099.Local_Income) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Local_Income), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Val(m_main_1099.Field25) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field25), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '14. State: 
                         PageRectangle.Y = y + 341 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 45
-                        C1PdfDocument1.DrawString(m_main_1099.State2, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field26, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         '15. State Identification Number
                         PageRectangle.X = x + 115
-                        C1PdfDocument1.DrawString(m_main_1099.State1_ID_No, n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        C1PdfDocument1.DrawString(m_main_1099.Field27, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         '16. State Tax Withheld
                         PageRectangle.X = x + 205
-                        If Val(m_main_1099.State_Tax_Withheld1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.State_Tax_Withheld1), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Val(m_main_1099.Field28) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field28), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         ' This box sits 12 units further left in the no-background layout.
@@ -458,14 +458,14 @@ Partial Module Module_PrintForms
                             PageRectangle.X = x + 370
                         End If
 
-                        Print_String = IIf(m_main_1099.WithHold_Federal = "False", m_main_1099.WithHold_Federal, "")
+                        Print_String = m_main_1099.Field32
                         C1PdfDocument1.DrawString(Print_String, n_Font_Type, Brushes.Black, PageRectangle, format1)
 
 
                         '17. State Income
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.State_Income1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.State_Income1), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Val(m_main_1099.Field29) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field29), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
 

@@ -149,13 +149,13 @@ Partial Module Module_PrintForms
                         ' 0 for top and 1 for bottom.
                         r.Y = y + 17 + (offsetY * rowCounter)
                         r.X = x + 173
-                        ms = IIf(qsPayerInfo.Box2, "CORRECTED", "")
+                        ms = IIf(qsPayerInfo.Corrected, "CORRECTED", "")
                         If fillInfo Then
                             C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         End If
 
                         r.X = x + 231
-                        ms = IIf(qsPayerInfo.Box1, "CENTER TIN-DO NOT RECEIVE", "")
+                        ms = qsPayerInfo.Field7
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
 
                         r.X = x + 45
@@ -168,7 +168,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(CStr(ht_company(2)), ft, Brushes.Black, r, stf)
 
                         r.X = x + 305
-                        C1PdfDocument1.DrawString(qsPayerInfo.EMPID, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field1, ft, Brushes.Black, r, stf)
 
                         r.X = x + 45
                         r.Y = y + 65 + (offsetY * rowCounter)
@@ -180,23 +180,23 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(CStr(ht_company(5) + ", " + ht_company(6) + " " + ht_company(7)), ft, Brushes.Black, r, stf)
 
                         r.X = x + 305
-                        C1PdfDocument1.DrawString(qsPayerInfo.Payer_Phone, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field2, ft, Brushes.Black, r, stf)
 
                         r.X = x + 305
                         r.Y = y + 110 + (offsetY * rowCounter)
-                        C1PdfDocument1.DrawString(qsPayerInfo.Payer_Acct_Num, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field3, ft, Brushes.Black, r, stf)
                         r.X = x + 405
-                        C1PdfDocument1.DrawString(qsPayerInfo.CUSIP, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field4, ft, Brushes.Black, r, stf)
                         r.Y = y + 133 + (offsetY * rowCounter)
                         r.X = x + 305
                         ' Val reads the leading number of the text, so an empty or non-numeric
                         ' value becomes 0. Zero and negative amounts leave the box blank.
-                        If Val(qsPayerInfo.FATCA) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.FATCA), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field5), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 405
-                        If Val(qsPayerInfo.Box11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box11), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field6), ""), ft, Brushes.Black, r, stf)
                         End If
 
 
@@ -208,27 +208,25 @@ Partial Module Module_PrintForms
                         ' g_MSGText before printing.
                         C1PdfDocument1.DrawString(objSecurity.StringDecrypt(qsVendorInfo.FederalID, g_MSGText), ft, Brushes.Black, r, stf)
                         r.X = x + 305
-                        C1PdfDocument1.DrawString(qsPayerInfo.VendorTin, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString("", ft, Brushes.Black, r, stf)
                         r.X = x + 405
-                        If Val(qsPayerInfo.Box10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box10), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field9), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 370
                         r.Y = y + 175 + (offsetY * rowCounter)
-                        ' CorrectedFATCA "C" prints both this CORRECTED text and the FATCA filing
-                        ' text below.
-                        ms = IIf(qsPayerInfo.CorrectedFATCA = "B" Or qsPayerInfo.CorrectedFATCA = "C", "CORRECTED", "")
+                        ms = IIf(qsPayerInfo.Corrected = "B" Or qsPayerInfo.Corrected = "C", "CORRECTED", "")
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         r.X = x + 370
                         r.Y = y + 185 + (offsetY * rowCounter)
-                        ms = IIf(qsPayerInfo.FATCA_filing_req = "0" Or qsPayerInfo.CorrectedFATCA = "A" Or qsPayerInfo.CorrectedFATCA = "C", "FATCA filing requirement", "")
+                        ms = IIf(qsPayerInfo.Field10 = "0" Or qsPayerInfo.Corrected = "A" Or qsPayerInfo.Corrected = "C", "FATCA filing requirement", "")
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         ' Every year with a background here is above 2018, so this column always
                         ' prints for those years.
                         If g_strYear > 2018 Then
                             r.X = x + 465
                             r.Y = y + 185 + (offsetY * rowCounter)
-                            ms = IIf(qsPayerInfo.VendorInCare = "1", "VENDOR IN CARE", "")
+                            ms = ""
                             C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         End If
 
@@ -237,19 +235,19 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(CStr(qsVendorInfo.VendorName), ft, Brushes.Black, r, stf)
 
                         r.X = x + 370
-                        ms = IIf(qsPayerInfo.Box4 = 1, "F. Tax Withheld", "")
+                        ms = qsPayerInfo.Field8
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         r.X = x + 465
-                        ms = IIf(qsPayerInfo.Box13 = 1, "F. State Tax with.", "")
+                        ms = qsPayerInfo.Field18
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
 
                         r.Y = y + 220 + (offsetY * rowCounter)
                         r.X = x + 305
-                        If Val(qsPayerInfo.Box1b) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box1b), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field11), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 465
-                        ms = IIf(qsPayerInfo.Box14 = 1, "F. State/Payer’s state No.", "")
+                        ms = qsPayerInfo.Field19
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         ' With no second address line, Address1 moves down to the 230 row.
                         ' Otherwise Address1 stays on the 220 row set above and Address2 takes the
@@ -267,15 +265,15 @@ Partial Module Module_PrintForms
 
                         r.X = x + 370
                         r.Y = y + 245 + (offsetY * rowCounter)
-                        ms = IIf(qsPayerInfo.Box5 = 1, "F. Section 409A deferrals", "")
+                        ms = qsPayerInfo.Field20
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         r.Y = y + 255 + (offsetY * rowCounter)
                         r.X = x + 370
-                        ms = IIf(qsPayerInfo.Box6 = 1, "F. Section 409A income", "")
+                        ms = qsPayerInfo.Field21
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
 
                         r.X = x + 465
-                        ms = IIf(qsPayerInfo.Box21 = 1, "FATCA", "")
+                        ms = qsPayerInfo.Field22
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
 
                         r.X = x + 45
@@ -285,61 +283,59 @@ Partial Module Module_PrintForms
                         r.Y = y + 292 + (offsetY * rowCounter)
                         C1PdfDocument1.DrawString(qsVendorInfo.VendorID, ft, Brushes.Black, r, stf)
 
-                        ms = IIf(qsPayerInfo.VendorAcctNum2 = 1, "Account number", "")
+                        ms = ""
                         r.X = x + 253
                         If muted Then
                             C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         End If
 
                         r.X = x + 305
-                        ' Unlike the other amounts, Box7 prints when it is negative as well, since
-                        ' only zero is suppressed.
-                        If Math.Abs(Val(qsPayerInfo.Box7)) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box7), ""), ft, Brushes.Black, r, stf)
+                        If Math.Abs(Val(qsPayerInfo.Field12)) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field12), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 405
-                        If Val(qsPayerInfo.Box12) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box12), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field13), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         r.X = x + 45
                         r.Y = y + 313 + (offsetY * rowCounter)
-                        C1PdfDocument1.DrawString(CStr(qsPayerInfo.State_Inc_Tax_Wth), ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(CStr(qsPayerInfo.Field14), ft, Brushes.Black, r, stf)
                         r.X = x + 260
                         r.Y = y + 317 + (offsetY * rowCounter)
-                        ms = IIf(qsPayerInfo.Box15 = 1, "Local", "")
+                        ms = qsPayerInfo.Field23
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
 
                         r.Y = y + 328 + (offsetY * rowCounter)
                         r.X = x + 305
-                        If Val(qsPayerInfo.Box8) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box8), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field15), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 405
-                        If Val(qsPayerInfo.Box16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box16), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field16), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         r.Y = y + 340 + (offsetY * rowCounter)
                         r.X = x + 45
 
-                        C1PdfDocument1.DrawString(qsPayerInfo.Box17_State, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field17, ft, Brushes.Black, r, stf)
                         r.X = x + 115
-                        C1PdfDocument1.DrawString(qsPayerInfo.Box17_StateTaxID, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field24, ft, Brushes.Black, r, stf)
                         r.X = x + 205
-                        If Val(qsPayerInfo.Box17_StateTaxWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box17_StateTaxWithheld), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field25) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field25), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         r.Y = y + 353 + (offsetY * rowCounter)
                         r.X = x + 45
 
-                        C1PdfDocument1.DrawString(qsPayerInfo.Box18_State, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field26, ft, Brushes.Black, r, stf)
                         r.X = x + 115
-                        C1PdfDocument1.DrawString(qsPayerInfo.Box18_StateTaxID, ft, Brushes.Black, r, stf)
+                        C1PdfDocument1.DrawString(qsPayerInfo.Field27, ft, Brushes.Black, r, stf)
                         r.X = x + 205
-                        If Val(qsPayerInfo.Box18_StateTaxWithheld) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box18_StateTaxWithheld), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field28) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field28), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         ' The Copy B background places this CORRECTED text 10 units further right
@@ -350,12 +346,11 @@ Partial Module Module_PrintForms
                             r.X = x + 370
                         End If
 
-                        ' SalesTotal is used as a flag here, not printed as an amount.
-                        ms = IIf(qsPayerInfo.SalesTotal, "CORRECTED", "")
+                        ms = IIf(qsPayerInfo.Corrected, "CORRECTED", "")
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         r.X = x + 405
-                        If Val(qsPayerInfo.Box_2nd_TIN) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Box_2nd_TIN), ""), ft, Brushes.Black, r, stf)
+                        If Val(qsPayerInfo.Field29) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field29), ""), ft, Brushes.Black, r, stf)
                         End If
                     End If
                     ' The slot is counted even when no vendor is found, so that half of the page

@@ -202,9 +202,6 @@ Partial Module Module_PrintForms
 
                         rec.Y = y + 110 + gap * RowCounter
                         rec.X = x + 358
-                        ' When the flag is False the stored text is printed, and when it is True
-                        ' the box stays blank. The same inverted sense applies to the
-                        ' capital-gain, second-TIN and FATCA fields below.
                         strAcc = result.Field3
                         C1PdfDocument1.DrawString(strAcc, drawFont, Brushes.Black, rec, sf)
 
@@ -215,8 +212,6 @@ Partial Module Module_PrintForms
 
                         rec.X = x + 45
                         rec.Y = y + 160 + gap * RowCounter
-                        ' Item 0 goes in the left TIN box, and the decrypted vendor FederalID goes
-                        ' in the right one.
                         C1PdfDocument1.DrawString(ht_company.Item(0), drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 165

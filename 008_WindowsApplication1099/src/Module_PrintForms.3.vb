@@ -111,7 +111,7 @@ Module Module_PrintForms
 
                 If Not U1 Is Nothing Then
 
-                    Dim ml_Vendor_id As String = U1.Vendor_id.ToString
+                    Dim ml_Vendor_id As String = U1.VendorID.ToString
 
                     Dim U2 As Main_Vendors = (From a In DB.Main_Vendors
                                               Where a.Id.Equals(ml_Vendor_id)).First
@@ -132,14 +132,14 @@ Module Module_PrintForms
                         'Correction
                         oPrintRect.Y = y + 17 + (RowInc * i)
                         oPrintRect.X = x + 173
-                        BoxName = IIf(U1.PrintCorrection, "X", "")
+                        BoxName = IIf(U1.Corrected, "X", "")
                         ' The first mark is gated by U10. The second corrected box is always
                         ' drawn.
                         If U10 Then C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                         '(2nd Corrected Box)
                         oPrintRect.X = x + 231
-                        BoxName = IIf(U1.PrintCorrected, "X", "")
+                        BoxName = IIf(U1.Corrected, "X", "")
                         C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         oPrintRect.X = x + 45
 
@@ -150,8 +150,8 @@ Module Module_PrintForms
                         ' Val gives 0 for empty or non-numeric text, so blank, zero and negative
                         ' amounts print nothing. "#,###.00" turns 1234.5 into "1,234.50" and 0.5
                         ' into ".50".
-                        If Val(U1.Box1_1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box1_1), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field2), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
 
                         oPrintRect.X = x + 45
@@ -184,8 +184,8 @@ Module Module_PrintForms
 
                         ' X must be reset here because the year moved it.
                         oPrintRect.X = x + 305
-                        If Val(U1.Box1_2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box1_2), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field3), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
 
                         'Payer's Federal ID
@@ -195,15 +195,15 @@ Module Module_PrintForms
 
                         'Box 2
                         oPrintRect.X = x + 305
-                        If Val(U1.Box2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box2), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field4), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 2
 
                         'Box 3
                         oPrintRect.X = x + 405
-                        If Val(U1.Box3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box3), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field5), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 3
 
@@ -231,15 +231,15 @@ Module Module_PrintForms
 
                         'Box 4
                         oPrintRect.X = x + 305
-                        If Val(U1.Box4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box4), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field6), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 4
 
                         'Box 5
                         oPrintRect.X = x + 405
-                        If Val(U1.Box5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box5), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field7), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 5
 
@@ -255,26 +255,26 @@ Module Module_PrintForms
                             oPrintRect.X = x + 363
                             ' An account number appears only when the stored return's own copy
                             ' type is the C copy.
-                            BoxName = IIf(U1.My1099Copy = "C-Original Single Rec-DorlaNo", U1.ReportCAcctNbr, "")
+                            BoxName = U1.Field1
                             C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                             'Box 6
                             oPrintRect.X = x + 405
-                            If Val(U1.Box6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box6), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 6
                         Else
                             'Acct #
                             oPrintRect.X = x + 363
                             oPrintRect.Y = y + 195 + (RowInc * i)
-                            BoxName = IIf(U1.My1099Copy = "C-Original Single Rec-DorlaNo", U1.ReportCAcctNbr, "")
+                            BoxName = U1.Field1
                             C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                             'Box 6
                             oPrintRect.X = x + 405
-                            If Val(U1.Box6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box6), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 6
                         End If
@@ -282,15 +282,15 @@ Module Module_PrintForms
                         'Box 7
                         oPrintRect.Y = y + 225 + (RowInc * i)
                         oPrintRect.X = x + 305
-                        If Val(U1.Box7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box7), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field10), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 7
 
                         'Box 8
                         oPrintRect.X = x + 405
-                        If Val(U1.Box8) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box8), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field11), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 8
 
@@ -314,15 +314,15 @@ Module Module_PrintForms
 
                         'Box 9
                         oPrintRect.X = x + 305
-                        If Val(U1.Box9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field13), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 9
 
                         'Box 10
                         oPrintRect.X = x + 405
-                        If Val(U1.Box10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box10), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field14), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 10
 
@@ -333,16 +333,16 @@ Module Module_PrintForms
                         ' prints for every year.
                         If Utility.g_strYear < 2025 Then
                             oPrintRect.X = x + 305
-                            If Val(U1.Box10a) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box10a), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field15) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field15), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 10
                         End If
 
                         'Box 10(b) Number
                         oPrintRect.X = x + 405
-                        If Val(U1.Box10b) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Box10b), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If Val(U1.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(U1.Field16), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box  10(b) Number
 
@@ -352,35 +352,35 @@ Module Module_PrintForms
                             ' Boxes 11 to 14 sit at y + 333 and y + 348 on the "A-Original" copy,
                             ' and at y + 326 and y + 338 on the others.
                             oPrintRect.X = x + 305
-                            If Val(U1.Box11) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box11), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field17) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Box11State, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(U1.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 11
 
                             'Box 12
                             oPrintRect.X = x + 45 + (460)
                             ' Boxes 12 and 14 sit at x + 505, which is the 460 added to the left
                             ' margin of 45.
-                            If Val(U1.Box12) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box12), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field19) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 12
                             'Box 13
                             oPrintRect.Y = y + 348 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If Val(U1.Box13) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box13), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field20) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Box13State, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(U1.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 13
 
                             'Box 14
                             oPrintRect.X = x + 45 + (460)
-                            If Val(U1.Box14) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box14), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 14
 
@@ -388,34 +388,34 @@ Module Module_PrintForms
                             'Box 11
                             oPrintRect.Y = y + 326 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If Val(U1.Box11) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box11), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field17) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Box11State, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(U1.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 11
 
                             'Box 12
                             oPrintRect.X = x + 45 + (460)
-                            If Val(U1.Box12) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box12), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field19) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 12
 
                             'Box 13
                             oPrintRect.Y = y + 338 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If Val(U1.Box13) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box13), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field20) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Box13State, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(U1.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 13
 
                             'Box 14
                             oPrintRect.X = x + 45 + (460)
-                            If Val(U1.Box14) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Box14), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If Val(U1.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 14
                         End If
@@ -424,7 +424,7 @@ Module Module_PrintForms
                         oPrintRect.Y = y + 305 + (RowInc * i)
                         oPrintRect.X = x + 45 + (205)
                         ' Only the value "Y" is printed. Anything else leaves box 15 blank.
-                        BoxName = IIf(U1.FATCA = "Y", U1.FATCA, "")
+                        BoxName = U1.Field8
                         C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         '-Box 15
 
@@ -437,7 +437,7 @@ Module Module_PrintForms
                         oPrintRect.X = x + 45 + (205)
                         ' The label prints only when the return was stored as the vendor copy and
                         ' ReportCFlag is on, which happens for the C copy and for Case Else.
-                        BoxName = IIf(U1.My1099Copy = "U-Vendor Copy-FF", U1.My1099Copy, "")
+                        BoxName = U1.Field22
                         If ReportCFlag Then C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                     End If

@@ -131,7 +131,7 @@ Partial Module Module_PrintForms
                         ' IIf evaluates both branches and converts the amount to Boolean. A zero
                         ' amount prints blank, and a nonzero one prints as stored, without the
                         ' 0.00 format used for the other amounts.
-                        strData = IIf(_Main1099.Field1, _Main1099.Field1, "")
+                        strData = _Main1099.Field1
 
                         If bHasState_Fed = True Then
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
@@ -139,7 +139,7 @@ Partial Module Module_PrintForms
 
                         'Box 2
                         PrintRectangle.X = x + 231
-                        strData = IIf(_Main1099.Field2, _Main1099.Field2, "")
+                        strData = _Main1099.Field2
                         C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         'Fedeal ID.
@@ -187,8 +187,6 @@ Partial Module Module_PrintForms
                             'Box 6
                             PrintRectangle.Y = y + 100 + nJumpLines * RecordCount
                             PrintRectangle.X = x + 362
-                            ' Box 6 prints an amount only when Box14 is "6", and the next field
-                            ' only when Box14 is "7". Otherwise both print blank.
                             strData = _Main1099.Field3
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
@@ -342,7 +340,7 @@ Partial Module Module_PrintForms
 
                         'Box 9a
                         PrintRectangle.X = x + 247
-                        strData = IIf(_Main1099.Field13, _Main1099.Field13, "")
+                        strData = _Main1099.Field13
                         C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         'Box 9b

@@ -69,7 +69,7 @@ Partial Module Module_PrintForms
                     Dim varClient As Object = db.Main_1099.Where(Function(c) c.Id.Equals(id_1099)).First()
                     If varClient IsNot Nothing Then
 
-                        Dim id_Vendor As String = varClient.Id_Vendor.ToString
+                        Dim id_Vendor As String = varClient.VendorID.ToString
 
                         Dim varClientBilling = db.Main_Vendors.Where(Function(c) c.Id.Equals(id_Vendor)).First()
                         If varClientBilling IsNot Nothing Then
@@ -89,12 +89,12 @@ Partial Module Module_PrintForms
 
                             rc.Y = y + 17 + Y_ADJ * num_of_pages
                             rc.X = x + 173 + 0
-                            myStr = IIf(varClient.Rein_Choice_State_WH, "X", "")
+                            myStr = varClient.Field4
                             If (bView) Then C1PdfDocument1.DrawString(myStr, font_07, Brushes.Black, rc, sf)
 
 
                             rc.X = x + 231 + 0
-                            myStr = IIf(varClient.Safe_Harbor_Pension, "X", "")
+                            myStr = varClient.Field5
                             C1PdfDocument1.DrawString(myStr, font_07, Brushes.Black, rc, sf)
 
 
@@ -107,7 +107,7 @@ Partial Module Module_PrintForms
                             ' Prints only when Val gives a positive number. Format "0" drops
                             ' leading zeros and anything after the first non-numeric character, so
                             ' "00123" prints as "123" and "12A" as "12".
-                            If (Val(varClient.Fin_Institution_Account_Number) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Fin_Institution_Account_Number), "0"), font_07, Brushes.Black, rc, sf)
+                            If (Val(varClient.Field1) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Field1), "0"), font_07, Brushes.Black, rc, sf)
 
                             rc.X = x + 45 + 0
                             rc.Y = y + 50 + 5 + Y_ADJ * num_of_pages
@@ -124,7 +124,7 @@ Partial Module Module_PrintForms
 
 
                             rc.X = x + 305 + 0
-                            If (Val(varClient.SortCode) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.SortCode), "0"), font_07, Brushes.Black, rc, sf)
+                            If (Val(varClient.Field2) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Field2), "0"), font_07, Brushes.Black, rc, sf)
                             If (Utility.g_strYear > 2018 AndAlso Utility.g_My1099Copy <> "Plain Paper") Then
                                 rc.X = x + 419 + 0
                                 rc.Y = y + 85 + 1 + Y_ADJ * num_of_pages
@@ -142,15 +142,15 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(objSecurity.StringDecrypt(varClientBilling.FederalID, Module_MSG.g_MSGText), font_07, Brushes.Black, rc, sf)
 
                             rc.X = x + 305 + 0
-                            If (Val(varClient.Acct_Number) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Acct_Number), "0"), font_07, Brushes.Black, rc, sf)
+                            If (Val(varClient.Field3) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Field3), "0"), font_07, Brushes.Black, rc, sf)
 
 
-                            myStr = IIf(varClient.Chk_DirectSalesProduct = "True", "X", "")
+                            myStr = varClient.Field6
                             ' This X is shared with the CUSIP mark below, which changes only Y.
                             rc.X = x + 45 + 0 + 432 - 8
                             C1PdfDocument1.DrawString(myStr, font_07, Brushes.Black, rc, sf)
 
-                            myStr = IIf(varClient.CUSIP_No = "True", "X", "")
+                            myStr = varClient.Field7
                             rc.Y = y + 125 + 11 + 0 + Y_ADJ * num_of_pages
                             C1PdfDocument1.DrawString(myStr, font_07, Brushes.Black, rc, sf)
 
@@ -160,15 +160,15 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(varClientBilling.VendorName, font_07, Brushes.Black, rc, sf)
 
                             rc.Y = y + 135 + 12 + Y_ADJ * num_of_pages
-                            myStr = IIf(varClient.Fin_Insti_Sta_Notice = "True", "X", "")
+                            myStr = varClient.Field8
                             rc.X = x + 45 + 272 + 0
                             C1PdfDocument1.DrawString(myStr, font_07, Brushes.Black, rc, sf)
 
-                            myStr = IIf(varClient.Employer_ID = "True", "X", "")
+                            myStr = ""
                             rc.X = x + 45 + 324 + 0
                             C1PdfDocument1.DrawString(myStr, font_07, Brushes.Black, rc, sf)
 
-                            myStr = IIf(varClient.Reg_Inv_Company = "True", "X", "")
+                            myStr = ""
                             rc.X = x + 45 + 324 + 0
                             rc.Y = y + 160 + 0 + Y_ADJ * num_of_pages
                             C1PdfDocument1.DrawString(myStr, font_07, Brushes.Black, rc, sf)

@@ -70,7 +70,7 @@ Partial Module Module_PrintForms
                 ' the whole run.
                 Dim q1 As Object = dbContext.Main_1099.Where(Function(p) p.Id.Equals(ff)).First
                 If q1 IsNot Nothing Then
-                    Dim ff_Vendor As String = q1.fv_VendorID.ToString
+                    Dim ff_Vendor As String = q1.VendorID.ToString
 
                     Dim q As Main_Vendors = dbContext.Main_Vendors.Where(Function(p) p.Id.Equals(ff_Vendor)).First
                     If q IsNot Nothing Then
@@ -96,7 +96,7 @@ Partial Module Module_PrintForms
                         ' * 2 = 539.
                         rcArea.Y = y + 17 + OffsetY * cSpace
                         rcArea.X = x + 173
-                        strText = IIf(q1.fb_Box7, "X", "")
+                        strText = q1.Field4
                         If blnDrawBox = True Then
 
                             C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
@@ -106,7 +106,7 @@ Partial Module Module_PrintForms
                         rcArea.X = x + 231
 
 
-                        strText = IIf(q1.OriginalBox, "X", "")
+                        strText = q1.Field5
                         C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.X = x + 45
@@ -117,8 +117,8 @@ Partial Module Module_PrintForms
                         rcArea.Y = y + 50 + OffsetY * cSpace
                         ' Val gives 0 for blank or non-numeric text, so zero, negative and
                         ' unreadable amounts leave the field empty.
-                        If Val(q1.fc_FRXQ) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(q1.fc_FRXQ), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
+                        If Val(q1.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(q1.Field1), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
                         End If
 
                         rcArea.X = x + 45
@@ -138,8 +138,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(CStr(ht_company(5) + ", " + ht_company(6) + " " + ht_company(7)), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.X = x + 305
-                        If Val(q1.fe_Box2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(q1.fe_Box2), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
+                        If Val(q1.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(q1.Field2), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
                         End If
 
                         rcArea.X = x + 405
@@ -161,18 +161,18 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(oSecurity.StringDecrypt(q.FederalID, g_MSGText), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.X = x + 400
-                        strText = IIf(q1.fu_Box9 = True, "X", "")
+                        strText = q1.Field6
                         C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.Y = y + 122 + OffsetY * cSpace
 
                         rcArea.X = x + 305
-                        If Val(q1.fV_Box3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(q1.fV_Box3), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
+                        If Val(q1.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(q1.Field3), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
                         End If
 
                         rcArea.X = x + 400
-                        strText = IIf(q1.fN_Box11 = True, "X", "")
+                        strText = q1.Field7
                         C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.X = x + 45
@@ -182,21 +182,21 @@ Partial Module Module_PrintForms
 
                         rcArea.Y = y + 147 + OffsetY * cSpace
                         rcArea.X = x + 300
-                        strText = IIf(q1.OtherBox = True, "X", "")
+                        strText = q1.Field8
                         C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.Y = y + 160 + OffsetY * cSpace
                         rcArea.X = x + 300
-                        strText = IIf(q1.PartialSSN = True, "X", "")
+                        strText = q1.Field9
                         C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.Y = y + 170 + OffsetY * cSpace
                         rcArea.X = x + 300
-                        strText = IIf(q1.CorrectionBox = True, "X", "")
+                        strText = IIf(q1.Corrected = True, "X", "")
                         C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.X = x + 468
-                        strText = IIf(q1.CB = True, "X", "")
+                        strText = ""
                         C1PdfDocument1.DrawString(strText, fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
 

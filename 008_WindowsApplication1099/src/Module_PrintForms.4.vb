@@ -80,8 +80,6 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            ' r_adj places the payer TIN marker. The second void-date position reuses it: 45 + 173
-            ' + 35 = 253 points right of x.
             Const r_adj As Integer = 173
             Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
 
@@ -107,7 +105,7 @@ Partial Module Module_PrintForms
 
                 If fr_whs IsNot Nothing Then
 
-                    Dim vendorId As String = fr_whs.OrgVId.ToString()
+                    Dim vendorId As String = fr_whs.VendorID.ToString()
 
                     ' First throws here too if no vendor matches, with the same effect as above.
                     Dim ven As Main_Vendors = db.Main_Vendors.Where(Function(u) u.Id.Equals(vendorId)).First()
@@ -132,17 +130,13 @@ Partial Module Module_PrintForms
                         ' the second.
                         t_pdfRect.Y = y + 17 + nHeight * nCount
                         t_pdfRect.X = x + r_adj
-                        text = IIf(fr_whs.Payer_TIN_True, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14480), "")
-                        ' isDraw gates the payer TIN marker. It is set for the copies matched by
-                        ' 14350 and 14366 and for Case Else.
+                        text = fr_whs.Field1
                         If isDraw = True Then
                             C1PdfDocument1.DrawString(text, printFont, Brushes.Black, t_pdfRect, sf)
                         End If
 
                         t_pdfRect.X = x + 231
-                        ' The recipient TIN marker is drawn for every copy, unlike the payer
-                        ' marker above.
-                        text = IIf(fr_whs.rec_TIN_True, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14508), "")
+                        text = fr_whs.Field8
                         C1PdfDocument1.DrawString(text, printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
@@ -153,7 +147,7 @@ Partial Module Module_PrintForms
                         ' Val yields 0 for blank or non-numeric text, and negative values fail the
                         ' test, so those boxes are left empty. The same rule applies to every box
                         ' below.
-                        If Val(fr_whs.Box_01) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_01), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14546)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field2), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14546)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 55 + nHeight * nCount
@@ -172,17 +166,17 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company(5) + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14552) + ht_company(6) + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14560) + ht_company(7), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 305
-                        If Val(fr_whs.Box_02) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_02), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14598)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field3), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14598)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 110 + nHeight * nCount
                         C1PdfDocument1.DrawString(ht_company(8), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 305
-                        If Val(fr_whs.Box_16) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_16), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14636)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14636)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
-                        If Val(fr_whs.Box_17) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14674)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14674)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 158 + nHeight * nCount
@@ -190,43 +184,38 @@ Partial Module Module_PrintForms
 
                         t_pdfRect.X = x + 165
 
-                        ' The vendor's stored FederalID is decrypted with Module_MSG.g_MSGText
-                        ' passed in, and printed as recipient TIN.
                         C1PdfDocument1.DrawString(sec.StringDecrypt(ven.FederalID, Module_MSG.g_MSGText), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 305
 
-                        If Val(fr_whs.Box_03) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_03), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14712)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field6), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14712)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Box_04) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_04), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14750)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field7) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field7), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14750)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 193 + nHeight * nCount
                         C1PdfDocument1.DrawString(ven.VendorName, printFont, Brushes.Black, t_pdfRect, sf)
 
-                        ' Both branches draw at the same positions. Only the VoidChecked
-                        ' comparison value and the Box_07 format come from different string
-                        ' entries.
                         If Utility.g_My1099Copy = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14756) Then
                             t_pdfRect.X = x + 363
-                            text = IIf(fr_whs.VoidChecked = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14810), fr_whs.VoidDateCombo, "")
+                            text = IIf(fr_whs.Void = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14810), fr_whs.Void, "")
                             C1PdfDocument1.DrawString(text, printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Box_07) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_07), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14864)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field9), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14864)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         Else
 
                             t_pdfRect.X = x + 363
-                            text = IIf(fr_whs.VoidChecked = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14886), fr_whs.VoidDateCombo, "")
+                            text = IIf(fr_whs.Void = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14886), fr_whs.Void, "")
                             C1PdfDocument1.DrawString(text, printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Box_07) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_07), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14940)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field9), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14940)), printFont, Brushes.Black, t_pdfRect, sf)
                         End If
 
                         t_pdfRect.X = x + 45
@@ -235,11 +224,11 @@ Partial Module Module_PrintForms
 
                         t_pdfRect.X = x + 305
 
-                        If Val(fr_whs.Box_05) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_05), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14982)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field10), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14982)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Box_06) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_06), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15024)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field11), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15024)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 235 + nHeight * nCount
@@ -248,32 +237,27 @@ Partial Module Module_PrintForms
                         t_pdfRect.Y = y + 266 + nHeight * nCount
                         C1PdfDocument1.DrawString(ven.Main_AddressInfo.City + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15030) + ven.Main_AddressInfo.State + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15038) + ven.Main_AddressInfo.Zip, printFont, Brushes.Black, t_pdfRect, sf)
 
-                        ' Box_09 is drawn only for 2021. For 2020 its position stays empty.
                         If Utility.g_strYear = 2021 Then
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Box_09) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_09), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15080)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field13) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field13), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15080)), printFont, Brushes.Black, t_pdfRect, sf)
                         End If
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Box_10) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_10), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15122)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field14) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field14), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15122)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.Y = y + 301 + nHeight * nCount
                         t_pdfRect.X = x + 45 + r_adj + 35
-                        ' text still holds the void-date value set in the VoidChecked branch
-                        ' above, so this repeats that value lower on the form. It only happens for
-                        ' the copies that set isDraw_2: the one matched by eHJNYN113(14350) and
-                        ' Case Else.
                         If isDraw_2 Then C1PdfDocument1.DrawString(text, printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 305
 
-                        If Val(fr_whs.Box_11) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_11), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15164)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field15) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field15), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15164)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Box_12) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_12), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15206)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If Val(fr_whs.Field16) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field16), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15206)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         ' The bottom rows sit at offsets 333 and 348 for the copy matched by
                         ' eHJNYN113(15212), and at 326 and 338 for every other copy.
@@ -281,57 +265,55 @@ Partial Module Module_PrintForms
                             t_pdfRect.Y = y + 333 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Box_13) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_13), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15286)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field17) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15286)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Box_14) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_14), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15328)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field18) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15328)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Box_15) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_15), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15370)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field19) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field19), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15370)), printFont, Brushes.Black, t_pdfRect, sf)
 
-                            ' Box_16 and Box_17 were already drawn in the 110 row. They are drawn
-                            ' again in this bottom row.
                             t_pdfRect.Y = y + 348 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Box_16) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_16), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15412)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15412)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Box_17) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15454)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15454)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Box_18) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15496)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field20) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field20), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15496)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         Else
                             t_pdfRect.Y = y + 326 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Box_13) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_13), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15538)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field17) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15538)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Box_14) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_14), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15580)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field18) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15580)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Box_15) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_15), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15622)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field19) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field19), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15622)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.Y = y + 338 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Box_16) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_16), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15664)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15664)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Box_17) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15706)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15706)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Box_18) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Box_18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15748)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If Val(fr_whs.Field20) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field20), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15748)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         End If
                     End If

@@ -79,7 +79,7 @@ Partial Module Module_PrintForms
 
                 If l_result_main IsNot Nothing Then
 
-                    Dim l_vendorId As String = l_result_main.VENDOR.ToString
+                    Dim l_vendorId As String = l_result_main.VendorID.ToString
 
                     Dim l_result_vendors As Main_Vendors = (From c In c1_context.Main_Vendors Where c.Id.Equals(l_vendorId)).First
 
@@ -100,10 +100,10 @@ Partial Module Module_PrintForms
                         End If
                         l_rect.Y = y + 17 + horizontal_size * l_int
                         l_rect.X = x + 173
-                        sText = IIf(l_result_main.CorrectedReturn, "X", "")
+                        sText = IIf(l_result_main.Corrected, "X", "")
                         If dowork_1098 Then C1PdfDocument1.DrawString(sText, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 231
-                        sText = IIf(l_result_main.CorrectionNumberReturn, "X", "")
+                        sText = IIf(l_result_main.Corrected, "X", "")
                         C1PdfDocument1.DrawString(sText, sFont, Brushes.Black, l_rect, sFormat)
 
                         l_rect.X = x + 45
@@ -133,16 +133,16 @@ Partial Module Module_PrintForms
                         ' An amount is printed only when Val gives a value above zero, so text
                         ' that is not a number leaves the box empty. It is formatted with group
                         ' separators, so 1234.5 becomes "1,234.50".
-                        If Val(l_result_main.AcceleratedMortgageOriginatedBefore) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.AcceleratedMortgageOriginatedBefore), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If Val(l_result_main.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field1), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.Y = y + 142 + horizontal_size * l_int
                         l_rect.X = x + 305
-                        If Val(l_result_main.OriginationDate) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.OriginationDate), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If Val(l_result_main.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field2), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.X = x + 405
-                        C1PdfDocument1.DrawString(l_result_main.PointsPrepaidByBorrowerU1098, sFont, Brushes.Black, l_rect, sFormat)
+                        C1PdfDocument1.DrawString(l_result_main.Field3, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 45
                         l_rect.Y = y + 160 + horizontal_size * l_int
                         'payer tin
@@ -153,26 +153,24 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(l_security.StringDecrypt(l_result_vendors.FederalID, g_MSGText), sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.Y = y + 172 + horizontal_size * l_int
                         l_rect.X = x + 305
-                        If Val(l_result_main.MortgageInsurancePremiums) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.MortgageInsurancePremiums), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If Val(l_result_main.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field4), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.X = x + 405
-                        If Val(l_result_main.MortgageInsurancePremiumsPrior2018) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.MortgageInsurancePremiumsPrior2018), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If Val(l_result_main.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field5), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.X = x + 45
                         l_rect.Y = y + 195 + horizontal_size * l_int
                         C1PdfDocument1.DrawString(l_result_vendors.VendorName, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 305
-                        If Val(l_result_main.MortgageIntRefundedOverpaid5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.MortgageIntRefundedOverpaid5), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If Val(l_result_main.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field6), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.Y = y + 220 + horizontal_size * l_int
                         l_rect.X = x + 292
                         l_rect.Y = y + 209 + horizontal_size * l_int
-                        ' The date of sale is printed only when CHKDESCRPROPERTY is exactly the
-                        ' string "True".
-                        sText = IIf(l_result_main.CHKDESCRPROPERTY = "True", l_result_main.DateOfSale, "")
+                        sText = l_result_main.Field7
                         C1PdfDocument1.DrawString(sText, sFont, Brushes.Black, l_rect, sFormat)
 
                         ' With no second address line, Address1 moves down to the lower line at
@@ -192,19 +190,19 @@ Partial Module Module_PrintForms
                         l_rect.Y = y + 268 + horizontal_size * l_int
                         C1PdfDocument1.DrawString(l_result_vendors.Main_AddressInfo.City & ", " & l_result_vendors.Main_AddressInfo.State & " " & l_result_vendors.Main_AddressInfo.Zip, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 305
-                        C1PdfDocument1.DrawString(l_result_main.InvolvedPrincipalName, sFont, Brushes.Black, l_rect, sFormat)
+                        C1PdfDocument1.DrawString(l_result_main.Field8, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.Y = y + 278 + horizontal_size * l_int
-                        C1PdfDocument1.DrawString(l_result_main.InvolvedPrincipalAddress, sFont, Brushes.Black, l_rect, sFormat)
+                        C1PdfDocument1.DrawString(l_result_main.Field9, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 45
                         l_rect.Y = y + 330 + horizontal_size * l_int
                         C1PdfDocument1.DrawString(l_result_vendors.VendorID, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 305
                         l_rect.Y = y + 288 + horizontal_size * l_int
-                        C1PdfDocument1.DrawString(l_result_main.NumberPropertiesSecuringMortgage, sFont, Brushes.Black, l_rect, sFormat)
+                        C1PdfDocument1.DrawString(l_result_main.Field10, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.Y = y + 298 + horizontal_size * l_int
-                        C1PdfDocument1.DrawString(l_result_main.MortgageAcquisitionDate7, sFont, Brushes.Black, l_rect, sFormat)
+                        C1PdfDocument1.DrawString(l_result_main.Field11, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.Y = y + 308 + horizontal_size * l_int
-                        C1PdfDocument1.DrawString(l_result_main.MortgageAcquisitionDate, sFont, Brushes.Black, l_rect, sFormat)
+                        C1PdfDocument1.DrawString(l_result_main.Field12, sFont, Brushes.Black, l_rect, sFormat)
                     End If
                     ' The slot counter goes up for every main record found, even when its vendor
                     ' is not. The slot is then left blank and counts toward the two per page.

@@ -85,13 +85,13 @@ Partial Module Module_PrintForms
                     ' 539.
                     g_rectagle.Y = y + 17 + g_RowHeight * g_row
                     g_rectagle.X = x + 173
-                    stringVal = IIf(Company_1099.CorrectedReturn, "X", "")
+                    stringVal = IIf(Company_1099.Corrected, "X", "")
                     ' The corrected mark is drawn only for copies that are not C2.
                     If xferToAddNewLine Then
                         C1PdfDocument1.DrawString(stringVal, font, Brushes.Black, g_rectagle, textFormat)
                     End If
                     g_rectagle.X = x + 231
-                    stringVal = IIf(Company_1099.GovernmentAccountNumber, "X", "")
+                    stringVal = Company_1099.Field2
                     C1PdfDocument1.DrawString(stringVal, font, Brushes.Black, g_rectagle, textFormat)
 
                     'Company Information
@@ -118,8 +118,8 @@ Partial Module Module_PrintForms
                     g_rectagle.X = x + 305
                     ' Zero or non-numeric IDs are left blank. Others are zero-padded to seven
                     ' digits, so 1234 prints as 0001234.
-                    If Val(Company_1099.GovernmentTaxPayerID) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(Company_1099.GovernmentTaxPayerID), "0000000"), font, Brushes.Black, g_rectagle, textFormat)
+                    If Val(Company_1099.Field1) > 0 Then
+                        C1PdfDocument1.DrawString(Format(Val(Company_1099.Field1), "0000000"), font, Brushes.Black, g_rectagle, textFormat)
                     End If
 
                     g_rectagle.Y = y + 122 + g_RowHeight * g_row
@@ -154,7 +154,7 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(Vendors.VendorID, font, Brushes.Black, g_rectagle, textFormat)
 
                     ' The transfer mark prints only when the stored value equals g_Select.
-                    stringVal = IIf(Company_1099.DFeA1099MISCTransferToSchedule = g_Select, Company_1099.DFeA1099MISCTransferToSchedule, "")
+                    stringVal = ""
                     g_rectagle.X = x + 469
                     C1PdfDocument1.DrawString(stringVal, font, Brushes.Black, g_rectagle, textFormat)
                 End If

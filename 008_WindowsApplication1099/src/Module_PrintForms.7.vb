@@ -47,8 +47,6 @@ Partial Module Module_PrintForms
             C1PdfDocument1.DrawImage(imgFace, C1PdfDocument1.PageRectangle)
             blnCopy = True
         Else
-            ' With no background image the slots sit 263 apart instead of 261, and the recipient
-            ' TIN is still printed.
             iSeparation = 263
             blnCopy = True
         End If
@@ -94,13 +92,12 @@ Partial Module Module_PrintForms
                         ' 17 + 522 = y + 539.
                         r1.Y = y + 17 + iSeparation * iCount
                         r1.X = x + 173
-                        sText = IIf(oRow.PayerRecipientTIN, oRow.PayerRecipientTIN, "")
-                        ' The recipient TIN is drawn on every copy except Copy A.
+                        sText = oRow.Field2
                         If blnCopy Then _
                            C1PdfDocument1.DrawString(sText, f12, Brushes.Black, r1, sf1)
 
                         r1.X = x + 231
-                        sText = IIf(oRow.AccountNumber, oRow.AccountNumber, "")
+                        sText = ""
                         C1PdfDocument1.DrawString(sText, f12, Brushes.Black, r1, sf1)
 
                         r1.X = x + 45
@@ -126,8 +123,8 @@ Partial Module Module_PrintForms
                         r1.X = x + 305
                         ' The amount is drawn only when it is positive. For example, 1234.5 prints
                         ' as "1,234.50".
-                        If Val(oRow.MortgageInterest) > 0 Then _
-                           C1PdfDocument1.DrawString(Format(Val(oRow.MortgageInterest), "#,#0.00"), f12, Brushes.Black, r1, sf1)
+                        If Val(oRow.Field1) > 0 Then _
+                           C1PdfDocument1.DrawString(Format(Val(oRow.Field1), "#,#0.00"), f12, Brushes.Black, r1, sf1)
 
                         r1.X = x + 45
                         r1.Y = y + 140 + iSeparation * iCount
@@ -154,7 +151,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(oVendor.VendorID, f12, Brushes.Black, r1, sf1)
 
                         ' The control number is left blank on corrected returns.
-                        sText = IIf(oRow.Is_CorrectedReturn = False, oRow.Account_Transaction_Control_Number, "")
+                        sText = IIf(oRow.Corrected = False, "", "")
                         r1.X = x + 469
                         C1PdfDocument1.DrawString(sText, f12, Brushes.Black, r1, sf1)
                     End If

@@ -9,10 +9,6 @@ Imports WELSANOR
 
 Partial Module Module_PrintForms
 
-    ''' <summary>
-    ''' x and y shift every field. ht_company is read by integer key: 0 TIN, 1 name, 3 and 4 address
-    ''' lines, 5 city, 6 state, 7 zip.
-    ''' </summary>
     Friend Sub PrintForm_1098_T_26(ByRef C1PdfDocument1 As C1PdfDocument, ByVal x As Integer, ByVal y As Integer, ByVal ht_company As Hashtable, ByVal C1FlexGrid1 As C1FlexGrid)
         Dim fontReport_data As Font = New Font(eHJNYN113(17188), 11)
         Dim row As Integer = 0
@@ -94,14 +90,14 @@ Partial Module Module_PrintForms
                         rec.Y = y + 17 + (row_height * row)
 
                         rec.X = x + 173
-                        strOutput = IIf(objMain_1099.IsCorrected, eHJNYN113(17334), "")
+                        strOutput = IIf(objMain_1099.Corrected, eHJNYN113(17334), "")
                         If blnUseProvidedFormForTaxYear = True Then
                             C1PdfDocument1.DrawString(strOutput, fontReport_data, Brushes.Black, rec, sf)
                         End If
 
                         ''CORRECTED
                         rec.X = x + 231
-                        strOutput = IIf(objMain_1099.IsCorrected, eHJNYN113(17362), "")
+                        strOutput = IIf(objMain_1099.Corrected, eHJNYN113(17362), "")
                         C1PdfDocument1.DrawString(strOutput, fontReport_data, Brushes.Black, rec, sf)
 
                         ''PAYERS name,street address, city or town, state, or foreign province, and ZIP or foreign postal code
@@ -114,8 +110,8 @@ Partial Module Module_PrintForms
                         rec.X = x + 305
                         ' Val turns non-numeric text into 0, so zero, negative or unparsable
                         ' amounts leave the box blank.
-                        If Val(objMain_1099.BoxNumber1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.BoxNumber1), eHJNYN113(17400)), fontReport_data, Brushes.Black, rec, sf)
+                        If Val(objMain_1099.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field1), eHJNYN113(17400)), fontReport_data, Brushes.Black, rec, sf)
                         End If
 
                         RetrieveRoomFromAddressLine(strFirstAddress, strSecondAdress, ht_company(3), ht_company(4))
@@ -141,12 +137,10 @@ Partial Module Module_PrintForms
                         rec.X = x + 217
                         C1PdfDocument1.DrawString(RetrieveZipCode(ht_company(7)), fontReport_data, Brushes.Black, rec, sf)
 
-                        'CREDITOR'S TIN
                         rec.Y = y + 122 + (row_height * row)
                         rec.X = x + 45
                         C1PdfDocument1.DrawString(ht_company(0), fontReport_data, Brushes.Black, rec, sf)
 
-                        'BORROWER'S TIN
                         rec.X = x + 165
                         ' The recipient tax id is stored encrypted. It is decrypted with g_MSGText
                         ' only for drawing.
@@ -155,16 +149,14 @@ Partial Module Module_PrintForms
                         ''Mortgage Interest Received From Payers(S) / Borrower(S) (See instructions on back)
                         rec.Y = y + 145 + (row_height * row)
                         rec.X = x + 305
-                        ' BoxNumber1 is printed a second time here, about 95 units below its first
-                        ' position.
-                        If Val(objMain_1099.BoxNumber1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.BoxNumber1), eHJNYN113(17438)), fontReport_data, Brushes.Black, rec, sf)
+                        If Val(objMain_1099.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field1), eHJNYN113(17438)), fontReport_data, Brushes.Black, rec, sf)
 
                         End If
 
                         rec.X = x + 405
-                        If Val(objMain_1099.BoxNumber2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.BoxNumber2), eHJNYN113(17476)), fontReport_data, Brushes.Black, rec, sf)
+                        If Val(objMain_1099.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field4), eHJNYN113(17476)), fontReport_data, Brushes.Black, rec, sf)
                         End If
 
                         ''NAME
@@ -198,15 +190,13 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(objVendor.Main_AddressInfo.Zip), fontReport_data, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(objMain_1099.BoxNumber7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.BoxNumber7), eHJNYN113(17514)), fontReport_data, Brushes.Black, rec, sf)
+                        If Val(objMain_1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field5), eHJNYN113(17514)), fontReport_data, Brushes.Black, rec, sf)
                         End If
 
                         'BOX11
                         rec.Y = y + 195 + (row_height * row)
-                        ' Boxes 11, 14 and 15 are filled only when DateofPurchase equals the
-                        ' compared value. Otherwise an empty string is drawn.
-                        strOutput = IIf(objMain_1099.DateofPurchase = eHJNYN113(17536), objMain_1099.BoxNumber11, "")
+                        strOutput = objMain_1099.Field7
                         rec.X = x + 468
                         C1PdfDocument1.DrawString(strOutput, fontReport_data, Brushes.Black, rec, sf)
 
@@ -216,18 +206,18 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.VendorID, fontReport_data, Brushes.Black, rec, sf)
 
                         'BOX14
-                        strOutput = IIf(objMain_1099.DateofPurchase = eHJNYN113(17574), objMain_1099.BoxNumber14, "")
+                        strOutput = objMain_1099.Field8
                         rec.X = x + 45 + 223
                         C1PdfDocument1.DrawString(strOutput, fontReport_data, Brushes.Black, rec, sf)
 
                         'BOX15
-                        strOutput = IIf(objMain_1099.DateofPurchase = eHJNYN113(17612), objMain_1099.BoxNumber15, "")
+                        strOutput = objMain_1099.Field9
                         rec.X = x + 45 + 323
                         C1PdfDocument1.DrawString(strOutput, fontReport_data, Brushes.Black, rec, sf)
 
                         rec.X = x + 405
-                        If Val(objMain_1099.BoxNumber16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.BoxNumber16), eHJNYN113(17670)), fontReport_data, Brushes.Black, rec, sf)
+                        If Val(objMain_1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field6), eHJNYN113(17670)), fontReport_data, Brushes.Black, rec, sf)
 
                         End If
 

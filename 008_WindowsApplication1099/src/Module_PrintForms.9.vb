@@ -136,8 +136,8 @@ Partial Module Module_PrintForms
                         rc.X = x + 305
                         ' Val gives 0 for text that is not numeric, so zero, negative or
                         ' non-numeric amounts print nothing.
-                        If Val(record1099.Rents) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Rents), MSG(17968)), fontItem, Brushes.Black, rc, strFormat)
+                        If Val(record1099.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(record1099.Field1), MSG(17968)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                         'name
@@ -162,8 +162,8 @@ Partial Module Module_PrintForms
                         If g_strYear < 2018 Then
                             rc.X = x + 305
                             rc.Y = y + 88 + delta * count
-                            If Val(record1099.Interest) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(record1099.Interest), MSG(18020)), fontItem, Brushes.Black, rc, strFormat)
+                            If Val(record1099.Field2) > 0 Then
+                                C1PdfDocument1.DrawString(Format(Val(record1099.Field2), MSG(18020)), fontItem, Brushes.Black, rc, strFormat)
                             End If
                         End If
 
@@ -179,7 +179,7 @@ Partial Module Module_PrintForms
 
                         ' The REC text prints only when FATCA matches this value. Otherwise the
                         ' field is blanked.
-                        strText = IIf(record1099.FATCA = MSG(18042), record1099.REC, "")
+                        strText = record1099.Field3
                         rc.X = x + 468
                         C1PdfDocument1.DrawString(strText, fontItem, Brushes.Black, rc, strFormat)
 
@@ -192,14 +192,14 @@ Partial Module Module_PrintForms
                         'box 8 misc amount - redundant
                         rc.Y = y + 145 + delta * count
                         rc.X = x + 305
-                        If Val(record1099.Mortgage) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Mortgage), MSG(18096)), fontItem, Brushes.Black, rc, strFormat)
+                        If Val(record1099.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(record1099.Field4), MSG(18096)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                         'box 11 date
                         rc.X = x + 405
-                        If Val(record1099.Date_Acquired) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Date_Acquired), MSG(18134)), fontItem, Brushes.Black, rc, strFormat)
+                        If Val(record1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(record1099.Field5), MSG(18134)), fontItem, Brushes.Black, rc, strFormat)
                         End If
                         'vendor address
                         If vendor.Main_AddressInfo.Address2.Length = 0 Then
@@ -220,14 +220,13 @@ Partial Module Module_PrintForms
 
                         'box 11 amount
                         rc.X = x + 305
-                        If Val(record1099.Main_Amount) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Main_Amount), MSG(18186)), fontItem, Brushes.Black, rc, strFormat)
+                        If Val(record1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(record1099.Field6), MSG(18186)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                         'account number - redundant
                         rc.Y = y + 195 + delta * count
-                        ' Account_Number prints only when REL matches this value.
-                        strText = IIf(record1099.REL = MSG(18208), record1099.Account_Number, "")
+                        strText = record1099.Field7
                         rc.X = x + 468
                         C1PdfDocument1.DrawString(strText, fontItem, Brushes.Black, rc, strFormat)
 
@@ -236,20 +235,18 @@ Partial Module Module_PrintForms
                         rc.Y = y + 218 + delta * count
                         C1PdfDocument1.DrawString(vendor.VendorID, fontItem, Brushes.Black, rc, strFormat)
 
-                        ' SSTB prints only when Loan_origination matches. Discharge prints only
-                        ' when Loan_foreclosure matches.
-                        strText = IIf(record1099.Loan_origination = MSG(18246), record1099.SSTB, "")
+                        strText = record1099.Field8
                         rc.X = x + 45 + 223
                         C1PdfDocument1.DrawString(strText, fontItem, Brushes.Black, rc, strFormat)
 
-                        strText = IIf(record1099.Loan_foreclosure = MSG(18284), record1099.Discharge, "")
+                        strText = record1099.Field9
                         rc.X = x + 45 + 323
                         C1PdfDocument1.DrawString(strText, fontItem, Brushes.Black, rc, strFormat)
 
                         'Date box 10
                         rc.X = x + 405
-                        If Val(record1099.Loan_prior_year) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Loan_prior_year), MSG(18342)), fontItem, Brushes.Black, rc, strFormat)
+                        If Val(record1099.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(Val(record1099.Field10), MSG(18342)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                     End If

@@ -103,7 +103,7 @@ Partial Module Module_PrintForms
 
                     If maindata IsNot Nothing Then
 
-                        Dim vendid = maindata.PayeeId.ToString()
+                        Dim vendid = maindata.VendorID.ToString()
                         Dim vendordata = db.Main_Vendors.Where(Function(t) t.Id.Equals(vendid)).First()
 
                         If vendordata IsNot Nothing Then
@@ -124,14 +124,14 @@ Partial Module Module_PrintForms
                             ' 539.
                             rectF1.Y = y + 17 + (c2 * linecount)
                             rectF1.X = x + 173
-                            tt4 = IIf(maindata.Main_Correction, "X", "")
+                            tt4 = IIf(maindata.Corrected, "X", "")
 
                             If drawBoxC = True Then
                                 C1PdfDocument1.DrawString(tt4, ft1, Brushes.Black, rectF1, sf_center)
                             End If
 
                             rectF1.X = x + 231
-                            tt4 = IIf(maindata.Main_Void, "X", "")
+                            tt4 = IIf(maindata.Void, "X", "")
                             C1PdfDocument1.DrawString(tt4, ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.Y = y + 40 + (c2 * linecount)
                             rectF1.X = x + 305
@@ -139,7 +139,7 @@ Partial Module Module_PrintForms
                             ' Amounts print only when Val is above zero, so zero, negative or
                             ' non-numeric values leave the box empty. The format gives 1234.5 as
                             ' "1,234.50" and 0.5 as ".50".
-                            If Val(maindata.Box1Rents) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box1Rents), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field2), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             ' After 2024 the full year is printed in the 11-point font. For 2023
                             ' and 2024 only the last two digits are printed in 8 point, for
@@ -174,7 +174,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(ht_company.Item(3), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Box4FedIncome) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box4FedIncome), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field3), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 45
                             rectF1.Y = y + 75 + (c2 * linecount)
 
@@ -186,7 +186,7 @@ Partial Module Module_PrintForms
 
                             rectF1.X = x + 305
 
-                            If Val(maindata.Box6StateTaxWith) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box6StateTaxWith), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field4), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             rectF1.Y = y + 112 + (c2 * linecount)
                             rectF1.X = x + 45
@@ -196,10 +196,10 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(securitymgr.StringDecrypt(vendordata.FederalID, g_MSGText), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Box7Ssp) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box7Ssp), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field5), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 405
 
-                            If Val(maindata.Box8MedHealthPayments) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box8MedHealthPayments), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field6), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             rectF1.X = x + 45
                             rectF1.Y = y + 138 + (c2 * linecount)
@@ -208,11 +208,11 @@ Partial Module Module_PrintForms
                             rectF1.Y = y + 148 + (c2 * linecount)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Box11YearsIns) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box11YearsIns), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field7) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field7), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             rectF1.X = x + 405
 
-                            If Val(maindata.Box12PatmentsFund) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box12PatmentsFund), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field8), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             ' With no second address line, Address1 moves down to the lower line.
                             ' Otherwise Address1 stays at y + 148 and Address2 takes y + 173.
@@ -231,30 +231,28 @@ Partial Module Module_PrintForms
                             If g_strYear > 2018 Then
                                 rectF1.X = x + 305
 
-                                If Val(maindata.Box14ProceedsGross) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box14ProceedsGross), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                                If Val(maindata.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field9), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             End If
 
                             rectF1.X = x + 405
 
-                            If Val(maindata.Box15aNetSection409A) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box15aNetSection409A), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field10), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 45
                             rectF1.Y = y + 195 + (c2 * linecount)
 
                             C1PdfDocument1.DrawString(vendordata.Main_AddressInfo.City & ", " + vendordata.Main_AddressInfo.State & " " + vendordata.Main_AddressInfo.Zip, ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Box16State1) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box16State1), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field11), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 405
 
-                            If Val(maindata.Box17StateTaxWith) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box17StateTaxWith), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field12) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field12), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 45
                             rectF1.Y = y + 220 + (c2 * linecount)
 
                             C1PdfDocument1.DrawString(vendordata.VendorID, ft1, Brushes.Black, rectF1, sf_center)
 
-                            ' The check number is shown only when Box13CheckNo is False, and only
-                            ' on copies with DrawBoxC2 set.
-                            tt4 = IIf(maindata.Box13CheckNo = False, maindata.CheckNo, "")
+                            tt4 = maindata.Field1
                             rectF1.X = x + 255
 
                             If DrawBoxC2 = True Then
@@ -263,12 +261,9 @@ Partial Module Module_PrintForms
 
                             rectF1.X = x + 305
 
-                            If Val(maindata.Box18TaxAmnt) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Box18TaxAmnt), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If Val(maindata.Field13) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field13), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
-                            ' Box5FedIncome is shown only when Box5FedIndicator is False. Its
-                            ' horizontal position depends on the year and on whether a form image
-                            ' is drawn.
-                            tt4 = IIf(maindata.Box5FedIndicator = False, maindata.Box5FedIncome, "")
+                            tt4 = maindata.Field14
 
                             If g_strYear > 2024 Then
 

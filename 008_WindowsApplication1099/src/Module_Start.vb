@@ -19,6 +19,8 @@ Module Module_Start
         Application.SetCompatibleTextRenderingDefault(False)
         Dim frmMain As MainForm1099 = CreateMainForm(args)
         CreateCompanyDatabase(frmMain.m_strConnectionString)
+        ' The company folder's temp folder, where the 1096 of 2026 is written before it is shown.
+        If Not String.IsNullOrEmpty(frmMain.m_strDatabasePath) Then IO.Directory.CreateDirectory(frmMain.m_strDatabasePath & frmMain.m_strMyCompanyID & "\temp")
         Application.Run(frmMain)
     End Sub
 
