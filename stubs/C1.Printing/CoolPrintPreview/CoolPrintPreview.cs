@@ -1,7 +1,8 @@
 // Stand-in for the CoolPrintPreview dialog and control (outside code; only its ZoomMode.cs is in
 // the repository, built here from 004_WindowsApplicationGL/src/CoolPrintPreview): a form with a
-// tool strip (print, zoom, page navigation) over a control that shows the pages of a
-// PrintDocument at a zoom mode or factor, from StartPage on.
+// tool strip (print, save as PDF, zoom, page navigation) over a control that shows the pages of a
+// PrintDocument at a zoom mode or factor, from StartPage on. A document of this assembly (a report's
+// Document) is saved with its text and lines; any other PrintDocument as pictures of its pages.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -122,6 +123,9 @@ namespace CoolPrintPreview
 
         /// <summary>Prints the document after the print dialog.</summary>
         public void Print() => PreviewPages.Print(FindForm(), document);
+
+        /// <summary>Asks where to save and writes the pages shown as a PDF file.</summary>
+        internal void SaveAsPdf() => PreviewPages.SaveAsPdf(FindForm(), pages);
     }
 
     public class CoolPrintPreviewDialog : Form
@@ -139,6 +143,7 @@ namespace CoolPrintPreview
             ShowInTaskbar = false;
 
             strip.Items.Add(new ToolStripButton("Print", null, (s, e) => preview.Print()));
+            strip.Items.Add(new ToolStripButton("Save PDF", null, (s, e) => preview.SaveAsPdf()));
             strip.Items.Add(new ToolStripSeparator());
             var zoom = new ToolStripDropDownButton("Zoom");
             zoom.DropDownItems.Add("Actual size", null, (s, e) => preview.ZoomMode = ZoomMode.ActualSize);
