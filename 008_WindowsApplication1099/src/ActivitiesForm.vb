@@ -27,6 +27,7 @@ Class ActivitiesForm
             If m_MyForm = AME_Form._Vendors Then
                 ActDelete.Enabled = False
             Else
+                ActOpen.Enabled = True
                 ActDelete.Enabled = True
                 ActUpdate.Enabled = True
                 ActPrint.Enabled = True
@@ -299,7 +300,7 @@ Class ActivitiesForm
         End If
     End Sub
 
-    Private Sub ActUpdate_Click(sender As System.Object, e As System.EventArgs) Handles ActUpdate.Click
+    Private Sub ActUpdate_Click(sender As System.Object, e As System.EventArgs) Handles ActUpdate.Click, ActOpen.Click
 
         Select Case m_MyForm
             Case AME_Form._Vendors

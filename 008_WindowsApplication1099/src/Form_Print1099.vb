@@ -374,7 +374,7 @@ Friend Class Form_Print1099
 
     End Sub
 
-    Private Sub cmb1099Form_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub cmb1099Form_KeyDown(sender As Object, e As KeyEventArgs) Handles cmb1099Form.KeyDown
         If cmb1099Form.DroppedDown = False Then
             If e.KeyCode = Keys.Enter Then
                 Me.SelectNextControl(Me.ActiveControl, True, True, True, True)

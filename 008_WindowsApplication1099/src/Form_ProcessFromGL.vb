@@ -75,7 +75,7 @@ Partial Friend Class Form_ProcessFromGL
 
     End Sub
 
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
 
         Me.Close()
 

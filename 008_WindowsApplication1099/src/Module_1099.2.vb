@@ -87,28 +87,30 @@ Partial Module Module_1099
     }
 
     ''' <summary>
-    ''' This list of filer field labels has 18 entries, the last one empty, and that empty entry
-    ''' counts toward any indexing or iteration.
+    ''' The names the print offsets are kept under in CreditsUpdate.xml, as the print code reads
+    ''' them: each form type for the 1099 copies, and the keys of the 1096 screens.
     ''' </summary>
     Friend list1099_Adjust As Object = New List(Of String) From {
-        "Account No:",
-        "Address:",
-        "Address Line1:",
-        "Address Line2:",
-        "City:",
-        "Email:",
-        "FAX:",
-        "Federal ID Number:",
-        "Name1:",
-        "Name2:",
-        "Phone:",
-        "State:",
-        "Tel:",
-        "ZIP:",
-        "Enter the name and title of the person required to sign:",
-        "Designated Filer (DF) information is required if reporting 1099-NEC Nonemployee Compensation.",
-        "How would you like to submit your Pyaments in 2020?",
-        ""
+        "1098",
+        "1098-E",
+        "1098-T",
+        "1099-A",
+        "1099-B",
+        "1099-C",
+        "1099-DIV",
+        "1099-INT",
+        "1099-K",
+        "1099-MISC",
+        "1099-NEC",
+        "1099-OID",
+        "1099-PATR",
+        "1099-Q",
+        "1099-R",
+        "1099-S",
+        "1099-SA",
+        "1096",
+        "f1096_23",
+        "1096-X-Margin"
     }
 
     ''' <summary>
