@@ -16,7 +16,8 @@ namespace C1.Win.C1Ribbon
 
     /// <summary>
     /// Colour schemes. The numbers are the ones the programs' visualStyle argument uses (AP's
-    /// setVisualStyle maps 1..7 to these names, and the VB parts assign that number directly).
+    /// setVisualStyle maps 1..7 to these names, and the VB parts assign that number directly);
+    /// Office2013Colorful is the one GL's start names.
     /// </summary>
     public enum VisualStyle
     {
@@ -28,5 +29,6 @@ namespace C1.Win.C1Ribbon
         Office2010Silver = 5,
         Office2007Black = 6,
         Office2010Black = 7,
+        Office2013Colorful = 8,
     }
 }
