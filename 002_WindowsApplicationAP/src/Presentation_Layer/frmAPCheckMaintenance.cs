@@ -71,30 +71,6 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             // Only bankName is left visible, so the drop-down shows one column of bank names.
             cmbCheckingAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["accountName"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankAccountNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["nextCheckNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["MICR"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["signatureFile"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["companyName"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["botLine1"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["botLine2"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["botLine3"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["botLine4"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["addr1"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["addr2"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["addr3"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLCompany"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLBank"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLCashDisc"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLUndDiv"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLGenDiv"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLUSA"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLCanada"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["GLMexico"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["beginCheckNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["endCheckNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["endReconciliationDate"].Visible = false;
 
             cmbCheckingAccount.ValueMember = "bankName";
 

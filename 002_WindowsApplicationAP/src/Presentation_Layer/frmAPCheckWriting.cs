@@ -141,15 +141,6 @@ namespace WindowsApplication_AP.Presentation_Layer
             this.cmbVendorName.BackColor = System.Drawing.Color.White;
             this.cmbVendorName.Splits[0].DisplayColumns["id"].Visible = false;
             this.cmbVendorName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["class1"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["class2"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["class3"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["contactName"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["nameOnCheck"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["address1"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["city"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["state"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["zipCode"].Visible = false;
             this.cmbVendorName.ValueMember = "id";
             this.cmbVendorName.DisplayMember = "vendorName";
             this.cmbVendorName.ColumnHeaders = false;
@@ -304,26 +295,9 @@ namespace WindowsApplication_AP.Presentation_Layer
             this.cmbCheckingAccount.DataSource = mainCheckingAccounts;
 
             this.cmbCheckingAccount.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["achId"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["balanceDate"].Visible = false;
             this.cmbCheckingAccount.Splits[0].DisplayColumns["routingNumber"].Visible = false;
             this.cmbCheckingAccount.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["postedGL"].Visible = false;
             this.cmbCheckingAccount.Splits[0].DisplayColumns["bankName"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankRoutingNumber"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankStreet"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankCity"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankState"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankZipCode"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankPhoneNumber"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankContactName"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkName1"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkName2"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkAddress1"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkAddress2"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkCity"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkState"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkZipCode"].Visible = false;
             this.cmbCheckingAccount.Splits[0].DisplayColumns["lastCheckNumber"].Visible = false;
             this.cmbCheckingAccount.Splits[0].DisplayColumns["accountBalance"].Visible = false;
 

@@ -58,9 +58,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbDepts.DataSource = depts;
             // The key column stays bound as ValueMember but is hidden; only the department ID and
             // name are shown.
-            cmbDepts.Splits[0].DisplayColumns["fkey"].Visible = false;
             cmbDepts.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
-            cmbDepts.ValueMember = "fkey";
+            cmbDepts.ValueMember = "id";
             cmbDepts.DisplayMember = "departmentName";
             cmbDepts.ColumnHeaders = false;
             cmbDepts.ExtendRightColumn = true;
@@ -87,14 +86,6 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             cmbVendorCode.Splits[0].DisplayColumns["id"].Visible = false;
             cmbVendorCode.Splits[0].DisplayColumns["vendorName"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["address"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["zip"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["country"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["currency"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["exchangeRate"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["termsCode"].Visible = false;
 
             cmbVendorCode.ValueMember = "id";
             cmbVendorCode.DisplayMember = "vendorID";
@@ -121,14 +112,6 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             cmbVendorName.Splits[0].DisplayColumns["id"].Visible = false;
             cmbVendorName.Splits[0].DisplayColumns["vendorID"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["address"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["zip"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["country"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["currency"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["exchangeRate"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["termsCode"].Visible = false;
 
             cmbVendorName.ValueMember = "id";
             cmbVendorName.DisplayMember = "vendorName";

@@ -22,22 +22,18 @@ namespace WindowsApplication_AP.Presentation_Layer
 			coas = apc.populateChartOfAccounts();
 
 			cmbAccounts.DataSource = coas;
-			cmbAccounts.Splits[0].DisplayColumns["costCenters"].Visible = false;
-			cmbAccounts.Splits[0].DisplayColumns["printName"].Visible = false;
 			cmbAccounts.Splits[0].DisplayColumns["id"].Visible = false;
-			cmbAccounts.Splits[0].DisplayColumns["Modified"].Visible = false;
-			cmbAccounts.Splits[0].DisplayColumns["OpearatorID"].Visible = false;
 
 			cmbAccounts.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = AlignHorzEnum.General;
 			cmbAccounts.ValueMember = "accountNumber";
-			cmbAccounts.DisplayMember = "accountName";
+			cmbAccounts.DisplayMember = "accountNumber";
 			cmbAccounts.ColumnHeaders = false;
 			cmbAccounts.ExtendRightColumn = true;
 
 			// Column widths are measured from sample strings, and the drop-down is exactly as wide
 			// as the two visible columns together.
-			int colEmwidth = getDropDownWidthCol1(cmbAccounts, "Emmmmmmmmmmmmmmm");
-			int colIDwidth = getDropDownWidthCol2(cmbAccounts, "9999");
+			int colEmwidth = getDropDownWidthCol1(cmbAccounts, "accountName");
+			int colIDwidth = getDropDownWidthCol2(cmbAccounts, "accountNumber");
 			cmbAccounts.Splits[0].DisplayColumns[0].Width = colEmwidth;
 			cmbAccounts.Splits[0].DisplayColumns[1].Width = colIDwidth;
 			cmbAccounts.DropDownWidth = colEmwidth + colIDwidth;
@@ -51,11 +47,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			coasAcctName = coas.OrderBy(col => col.accountName).ToList();
 
 			cmbDescription.DataSource = coasAcctName;
-			cmbDescription.Splits[0].DisplayColumns["costCenters"].Visible = false;
-			cmbDescription.Splits[0].DisplayColumns["printName"].Visible = false;
 			cmbDescription.Splits[0].DisplayColumns["id"].Visible = false;
-			cmbDescription.Splits[0].DisplayColumns["Modified"].Visible = false;
-			cmbDescription.Splits[0].DisplayColumns["OpearatorID"].Visible = false;
 			cmbDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
 
 			cmbDescription.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = AlignHorzEnum.General;
@@ -65,7 +57,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			cmbDescription.ColumnHeaders = false;
 			cmbDescription.ExtendRightColumn = true;
 
-			int colEmwidth = getDropDownWidthCol2(cmbDescription, "ƒ");
+			int colEmwidth = getDropDownWidthCol2(cmbDescription, "accountName");
 			cmbDescription.Splits[0].DisplayColumns[0].Width = colEmwidth;
 			cmbDescription.DropDownWidth = colEmwidth;
 		}
@@ -81,13 +73,13 @@ namespace WindowsApplication_AP.Presentation_Layer
 			cmbDept.Splits[0].DisplayColumns["departmentID"].Visible = false;
 
 			cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = AlignHorzEnum.General;
-			cmbDept.ValueMember = "departmentNumber";
-			cmbDept.DisplayMember = "departmentName";
+			cmbDept.ValueMember = "id";
+			cmbDept.DisplayMember = "departmentID";
 			cmbDept.ColumnHeaders = false;
 			cmbDept.ExtendRightColumn = true;
 
-			int colEmwidth = getDropDownWidthCol1(cmbDept, "Emmmmmmmmmmmmmmm");
-			int colIDwidth = getDropDownWidthCol2(cmbDept, "IDs");
+			int colEmwidth = getDropDownWidthCol1(cmbDept, "departmentName");
+			int colIDwidth = getDropDownWidthCol2(cmbDept, "departmentID");
 			cmbDept.Splits[0].DisplayColumns[0].Width = colEmwidth;
 			cmbDept.Splits[0].DisplayColumns[1].Width = colIDwidth;
 			cmbDept.DropDownWidth = colEmwidth + colIDwidth;

@@ -248,7 +248,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                     {
                         MessageBox.Show("Invalid amount in the field", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                         grd.Focus();
-                        grd.Select(grd.Row, grd.Cols[3].Index);
+                        grd.Select(grd.Row, grd.Cols[5].Index);
                         return;
                     }
                     // Compute returns an object whose text form may carry characters Decimal.Parse
@@ -266,8 +266,8 @@ namespace WindowsApplication_AP.Presentation_Layer
                    
 
                     // adjust balance and set focus to the next row
-                     if (depts.Count == 0) grd.Select(grd.Row + 1, grd.Cols[6].Index);
-                     else grd.Select(grd.Row, grd.Cols[4].Index);
+                     if (depts.Count == 0) grd.Select(grd.Row + 1, grd.Cols[0].Index);
+                     else grd.Select(grd.Row, grd.Cols[2].Index);
                 }
             }
         }

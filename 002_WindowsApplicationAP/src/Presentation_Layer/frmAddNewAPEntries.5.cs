@@ -21,7 +21,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             // Entering the grid always moves the selection to row 1 in the account column, so
             // typing starts at the first data row.
-            grd.Select(1, grd.Cols[(string)AMEUtil.CHARTOFACCOUNTS_ID].Index);
+            grd.Select(1, grd.Cols[COLS.acctID].Index);
             grd.Focus();
         }
 
@@ -32,7 +32,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             // Dispatches on the edited column; each handler receives the text chosen in the
             // matching combo box.
-            if (gr.Col == gr.Cols[(string)AMEUtil.CHARTOFACCOUNTS_ID].Index)
+            if (gr.Col == gr.Cols[COLS.acctID].Index)
             {
                 AccountColHandler(gr, cmbAccounts.Text);
 
@@ -47,7 +47,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 amountColHandler(gr);
 
             }
-            else if (gr.Col == gr.Cols[(string)AMEUtil.DEPARTMENTS_ID].Index)
+            else if (gr.Col == gr.Cols[COLS.deptID].Index)
             {
                 DeptColHandler(gr, cmbDept.Text);                
             }

@@ -433,14 +433,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbVendorCode.BackColor = Color.White;
             cmbVendorCode.Splits[0].DisplayColumns["id"].Visible = false;
             cmbVendorCode.Splits[0].DisplayColumns["vendorName"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["address1"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["address2"].Visible = false;
             cmbVendorCode.Splits[0].DisplayColumns["accountNumber"].Visible = false;
             cmbVendorCode.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["zipcode"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["countryName"].Visible = false;
             cmbVendorCode.ValueMember = "id";
             cmbVendorCode.DisplayMember = "vendorID";
             cmbVendorCode.ColumnHeaders = false;
@@ -449,7 +443,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             int w1 = getDropDownWidthCol1(cmbVendorCode, "vendorID");
             int w2 = getDropDownWidthCol2(cmbVendorCode, "vendorName");
             cmbVendorCode.Splits[0].DisplayColumns["vendorID"].Width = w1;
-            cmbVendorCode.Splits[0].DisplayColumns["description"].Width = w2;
+            cmbVendorCode.Splits[0].DisplayColumns["vendorName"].Width = w2;
             // The drop-down is made as wide as both measured columns together, so neither is cut
             // off.
             cmbVendorCode.DropDownWidth = w1 + w2;
@@ -471,25 +465,18 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbVendorName.BackColor = Color.White;
             cmbVendorName.Splits[0].DisplayColumns["id"].Visible = false;
             cmbVendorName.Splits[0].DisplayColumns["vendorID"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["address1"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["address2"].Visible = false;
             cmbVendorName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
             cmbVendorName.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["zipcode"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["countryName"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorName"].Visible = false;
             cmbVendorName.ValueMember = "id";
             // The name combo shows the description column while keeping the vendor id as its
             // value, the same as the code combo. This lets both combos point to the same vendor by
             // id.
-            cmbVendorName.DisplayMember = "description";
+            cmbVendorName.DisplayMember = "vendorName";
             cmbVendorName.ColumnHeaders = false;
             cmbVendorName.ExtendRightColumn = true;
 
-            int w2 = getDropDownWidthCol2(cmbVendorCode, "description");
-            cmbVendorName.Splits[0].DisplayColumns["description"].Width = w2;
+            int w2 = getDropDownWidthCol2(cmbVendorCode, "vendorName");
+            cmbVendorName.Splits[0].DisplayColumns["vendorName"].Width = w2;
             cmbVendorName.DropDownWidth = w2;
         }
         #endregion fill comboboxes

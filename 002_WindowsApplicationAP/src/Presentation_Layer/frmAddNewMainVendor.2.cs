@@ -172,10 +172,6 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbDescription.DataSource = coasAcctName;
             cmbDescription.Splits[0].DisplayColumns["id"].Visible = false;
             cmbDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["accountTypeId"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["faCurrentValuationBasis"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["faTransferCode"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["faOrigustionCode"].Visible = false;
             cmbDescription.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
             cmbDescription.ValueMember = "id";
             cmbDescription.DisplayMember = "accountName";
@@ -203,19 +199,19 @@ namespace WindowsApplication_AP.Presentation_Layer
             depts = DeptSpecialCase(depts);
             cmbDept.DataSource = depts;
             cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbDept.Splits[0].DisplayColumns["departmentDescription"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
             cmbDept.ValueMember = "id";
             cmbDept.DisplayMember = "departmentID";
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
 
             // Finding the correct width of the content lines in this column.
-            int col1 = GetDropDownWidthCol1(cmbDept, "DepartmentID");
-            int col2 = GetDropDownWidthCol2(cmbDept, "departmentDescription");
+            int col1 = GetDropDownWidthCol1(cmbDept, "departmentID");
+            int col2 = GetDropDownWidthCol2(cmbDept, "departmentName");
 
             // Autofiting the first column of the combo to the size of its content
-            cmbDept.Splits[0].DisplayColumns["DepartmentID"].Width = col1;
-            cmbDept.Splits[0].DisplayColumns["departmentDescription"].Width = col2;
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Width = col1;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = col2;
             cmbDept.DropDownWidth = col1 + col2;
         }
 
@@ -268,10 +264,6 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbAccounts.DataSource = coas;
             cmbAccounts.Splits[0].DisplayColumns["id"].Visible = false;
             cmbAccounts.Splits[0].DisplayColumns["accountName"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["accountTypeId"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["faCurrentValuationBasis"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["faTransferCode"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["faOrigustionCode"].Visible = false;
             cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
             cmbAccounts.ValueMember = "id";
             cmbAccounts.DisplayMember = "accountNumber";
@@ -281,11 +273,11 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             // Finding the correct width of the content lines in this column.
             int col1 = GetDropDownWidthCol1(cmbAccounts,"accountNumber");
-            int col2 = GetDropDownWidthCol2(cmbAccounts,"description");
+            int col2 = GetDropDownWidthCol2(cmbAccounts,"accountName");
             
             // Autofiting the first column of the combo to the size of its content
             cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Width = col1 ;
-            cmbAccounts.Splits[0].DisplayColumns["description"].Width = col2;
+            cmbAccounts.Splits[0].DisplayColumns["accountName"].Width = col2;
             cmbAccounts.DropDownWidth = col1 + col2;
             
         }

@@ -69,22 +69,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             this.cmbVendorName.BackColor = System.Drawing.Color.White;
             // These column names must match MainVendor property names, so only vendorName stays
             // visible in the drop-down.
-            this.cmbVendorName.Splits[0].DisplayColumns["vendorId"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["vendorEmailAddress"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["vendorPhone"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["vendorUnappliedCreditsAccount"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["vendorEmailCopy"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["vendorIsNeverPurge"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["select"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["showYTDInfo1099"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["autoCreateBill"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["autoCreateBillEntryType"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["autoCreateBillDay"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["autoCreateBillPON"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["isFixedAssetVendor"].Visible = false;
-            this.cmbVendorName.Splits[0].DisplayColumns["isMasterVendor"].Visible = false;
 
-            this.cmbVendorName.ValueMember = "vendorId";
+            this.cmbVendorName.ValueMember = "vendorID";
             this.cmbVendorName.DisplayMember = "vendorName";
             this.cmbVendorName.ColumnHeaders = false;
             this.cmbVendorName.ExtendRightColumn = true;

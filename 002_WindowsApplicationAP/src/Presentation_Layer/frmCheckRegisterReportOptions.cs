@@ -56,33 +56,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             // Only bankName is left visible. Each column name here must match a public member of
             // MainCheckingAccounts, or the DisplayColumns lookup fails at load.
             cmbCheckingAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["companyNumber"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["balance"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["activeAccountFlag"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["entryDate"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["entryTime"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["startRange"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["endRange"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["lastCheckNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["authorizationOneToPrint"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["authorizationTwoToPrint"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["chartOfAccountLink"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["companyName"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankRoutingNumbers"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankMailingName"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankAddressOne"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankAddressTwo"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankAddressThree"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankAddressFour"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankLineContinued"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankContactPerson"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankPhoneNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["faxNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["employeeNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankIdNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["fractionalToRound"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["autoStatementMatchPercentage"].Visible = false;
             cmbCheckingAccount.ValueMember = "id";
             cmbCheckingAccount.ColumnHeaders = false;
             cmbCheckingAccount.ExtendRightColumn = true;

@@ -74,20 +74,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbVendorName.BackColor = Color.White;
             // These hidden columns must exist on MainVendor under these exact names, or the Splits
             // lookup fails at this point.
-            cmbVendorName.Splits[0].DisplayColumns["symbolic"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["name"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["name1"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["name2"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["note"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["acctIds"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["curID"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["invoiceNumber"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["status"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["country"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["privacy"].Visible = false;
-            cmbVendorName.ValueMember = "VendorId";
-            cmbVendorName.DisplayMember = "VendorName";
+            cmbVendorName.ValueMember = "vendorID";
+            cmbVendorName.DisplayMember = "vendorName";
             cmbVendorName.ColumnHeaders = false;
             cmbVendorName.ExtendRightColumn = true;
             cmbVendorName.DropDownWidth = 200;

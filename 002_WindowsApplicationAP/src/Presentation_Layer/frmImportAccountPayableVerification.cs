@@ -81,9 +81,6 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbAcctNum.DataSource = coas;
             cmbAcctNum.Splits[0].DisplayColumns["id"].Visible = false;
             cmbAcctNum.Splits[0].DisplayColumns["idGroup"].Visible = false;
-            cmbAcctNum.Splits[0].DisplayColumns["idSubledger"].Visible = false;
-            cmbAcctNum.Splits[0].DisplayColumns["normalBalance"].Visible = false;
-            cmbAcctNum.Splits[0].DisplayColumns["isActive"].Visible = false;
             cmbAcctNum.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
             cmbAcctNum.ValueMember = "accountNumber";
             cmbAcctNum.DisplayMember = "accountNumber";
@@ -116,9 +113,6 @@ namespace WindowsApplication_AP.Presentation_Layer
             cmbAcctName.DataSource = sortedAcctNames;
             cmbAcctName.Splits[0].DisplayColumns["id"].Visible = false;
             cmbAcctName.Splits[0].DisplayColumns["idGroup"].Visible = false;
-            cmbAcctName.Splits[0].DisplayColumns["idSubledger"].Visible = false;
-            cmbAcctName.Splits[0].DisplayColumns["normalBalance"].Visible = false;
-            cmbAcctName.Splits[0].DisplayColumns["isActive"].Visible = false;
 // The name combo shows only the name column, while the number combo shows both number and name.
 cmbAcctName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
             cmbAcctName.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;

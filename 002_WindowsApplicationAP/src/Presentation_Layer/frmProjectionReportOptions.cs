@@ -84,21 +84,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			if (vendors.Count == 0) { return; }
 			cmbVendorName.DataSource = vendors;
 			cmbVendorName.BackColor = Color.White;
-			cmbVendorName.Splits[0].DisplayColumns["vendorId"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["vendorActive"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["defaultAccount"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["defaultDescription"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["contactName"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["address1"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["address2"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["city"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["state"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["zip"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["phoneNumber1"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["phoneNumber2"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["faxNumber"].Visible = false;
-			cmbVendorName.Splits[0].DisplayColumns["emailAddress"].Visible = false;
-			cmbVendorName.ValueMember = "vendorId";
+			cmbVendorName.ValueMember = "vendorID";
 			cmbVendorName.DisplayMember = "vendorName";
 			cmbVendorName.ColumnHeaders = false;
 			cmbVendorName.ExtendRightColumn = true;

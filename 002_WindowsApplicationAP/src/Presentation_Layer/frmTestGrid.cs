@@ -84,10 +84,6 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             //hide unnecessary columns
             cmbAccounts.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["accountTypeID"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["description"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["parent"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["hierarchyLevel"].Visible = false;
 
             //set column appearance
             cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
@@ -116,11 +112,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             //hide unnecessary columns
             cmbDescription.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["accountTypeID"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["parent"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["hierarchyLevel"].Visible = false;
             cmbDescription.Splits[0].DisplayColumns["accountName"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["description"].Visible = false;
 
             //set column appearance
             cmbDescription.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;

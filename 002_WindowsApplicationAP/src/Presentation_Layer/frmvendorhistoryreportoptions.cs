@@ -61,19 +61,6 @@ namespace WindowsApplication_AP.Presentation_Layer
             // These column names must match MainVendor's bound property names; everything except
             // vendorName is hidden.
             cmbVendorName.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["address1"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["address2"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["country"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["zipcode"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["phoneNumber"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["faxnumber"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["email"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["taxid"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["TaxLiable"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["dateadded"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["expenseaccountnum"].Visible = false;
 
             cmbVendorName.ValueMember = "id";
             cmbVendorName.DisplayMember = "vendorName";
