@@ -1,6 +1,8 @@
 Imports System.Data.Common
 Imports System.Globalization
 
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("1099.Tests")>
+
 ''' <summary>
 ''' The start of the 1099 program. The host that launched the module and set the main window's
 ''' public fields is not part of this code, so the start takes them from the command line, in the
