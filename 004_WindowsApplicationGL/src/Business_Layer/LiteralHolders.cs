@@ -459,13 +459,13 @@ namespace WindowsApplication_GL
         }
     }
 
-    enum DataType
+    static class DataType
     {
-        headerAccounDebit,
-        headerAccountCredit,
-        headerAccountCredit2,
-        totalAccountDebit,
-        totalAccountCredit
+        public const string headerAccounDebit = "HD";
+        public const string headerAccountCredit = "HC";
+        public const string headerAccountCredit2 = "HC2";
+        public const string totalAccountDebit = "TD";
+        public const string totalAccountCredit = "TC";
     }
 
     enum ScrollBarCommands
@@ -485,9 +485,9 @@ namespace WindowsApplication_GL
         January = 1, February, March, April, May, June, July, August, September, October, November, December
     }
 
-    enum GeneralLedgerReports
+    static class GeneralLedgerReports
     {
-        BalanceSheet
+        public const int BalanceSheet = (int)GLReportTypeEnum.BalanceSheetReport;
     }
 
     static class AMEMessages

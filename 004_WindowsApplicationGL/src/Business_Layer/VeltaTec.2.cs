@@ -26,6 +26,55 @@ namespace WindowsApplication_GL.Business_Layer
     public static uint osVersion = 0;
     public static int countForm = 0;
 
+    // The names the reports, the check entry and the bank reconciliation use for fixed texts,
+    // row kinds, layout files and options.
+    public const string customGLCheckDepartment = "12345";
+    public const string UNASSIGN_DEPARTMENTID = "12345";
+    public const string mergeDeptNum = "12345";
+    public const string UNDEFINED = "Un-Assigned";
+    public const string CALENDAR_YEAR_END = "12";
+    public const string HEADERROW_ONLY = "H";
+    public const string FOOTERROW_ONLY = "F";
+    public const string EMPTYROW_ONLY = "E";
+    public const string SST_INVENTORY = "Inventory";
+    public const string SST_COGS = "Cost of Goods Sold";
+    public const string SUPPRESS_ZERO_ACCOUNTS = "hideZeroBalanceAccounts";
+    public const string asOf = "As of ";
+    public const string dash = " - ";
+    public const string indent6Spaces = "      ";
+    public const string fileExtensionXml = ".xml";
+    public const string trialBalanceNewFileName = "TrialBalance";
+    public const string trialBalanceNewReportName = "Trial Balance";
+    public const string gLSetupEndOfYearEmpty = "    * End of Year * in the G/L setup, is not set ! \n    Please set it to continue ";
+    public const string gLSetupMessageBoxTitle = "Fiscal Year";
+    public const string notFoundMessage = "Not found: ";
+    public const string bankRecDepositsFileName = "Deposits.pdf";
+    public const string bankRecChecksFileName = "Checks.pdf";
+    public const string bankRecFinalPageFileName = "FinalPage.pdf";
+    public const bool YES = true;
+    public const string REP_PREFIX_HEADER = "H";
+    public const string REP_PREFIX_TOTAL = "T";
+    public const string OPTION_P_L_SHOW_COMPARATIVE_CY = "Current Year";
+    public const string OPTION_P_L_SHOW_COMPARATIVE_2CY = "Two Years Earlier Option";
+    public const string OPTION_PRINT_COVER_SHEET = "Print Cover Sheet Option";
+    public const string OPTION_PRINT_DISCLAIMER = "Print Disclaimer Letter Option";
+    public const string PROFIT_N_LOSS_1YEAR_CALENDAR_REPORT = "PL Comparative";
+    public const string PROFIT_N_LOSS_1YEAR_CALENDAR_XML = "PLComparative";
+    public const string PROFIT_N_LOSS_1YEAR_CALENDAR_REPORT_EXT = ".xml";
+    public const string PROFIT_N_LOSS_2YEAR_CALENDAR_REPORT = "PL Comparative Two Years";
+    public const string PROFIT_N_LOSS_2YEAR_CALENDAR_XML = "PLComparativeTwoYears";
+    public const string PROFIT_N_LOSS_XML_REPORT_EXT = ".xml";
+    public const string PROFIT_LOSS_PAGEOPTIONS_CY = "EndOfPage";
+    public const string PROFIT_LOSS_PAGEOPTIONS_2CY = "EndOfPage";
+    public const string PROFIT_N_LOSS_1YEAR_CALENDAR_BUFFER = "EndOfPage";
+    public const string PROFIT_N_LOSS_2YEAR_CALENDAR_BUFFER = "EndOfPage";
+
+    /// <summary>A department number as the department lists hold it (trimmed text).</summary>
+    public static string convertDepartment(string departmentNumber)
+    {
+      return departmentNumber.Trim();
+    }
+
     /// <summary>
     /// dataPath and programPath must be set before the derived folders below. Each is joined
     /// without a separator, so it needs a trailing backslash: dataPath "D:\Data\" and company "01"

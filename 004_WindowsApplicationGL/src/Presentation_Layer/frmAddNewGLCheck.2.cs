@@ -22,25 +22,26 @@ namespace WindowsApplication_GL.Presentation_Layer
             // holds the bound fields afterwards.
             cmbAccounts.DataSource = coas;
 
-            cmbAccounts.Splits[0].DisplayColumns["acctID"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["divID"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
             cmbAccounts.Splits[0].DisplayColumns["accountType"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["suspenseAccount"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["postingAccount"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["acctName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
+            cmbAccounts.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
 
-            cmbAccounts.ValueMember = "acctName";
-            cmbAccounts.DisplayMember = "acctNumber";
+            cmbAccounts.ValueMember = "accountName";
+            cmbAccounts.DisplayMember = "accountNumber";
             cmbAccounts.ColumnHeaders = false;
             cmbAccounts.ExtendRightColumn = true;
 
             int col1Width = 0;
             int col2Width = 0;
-            col1Width = getDropDownWidthCol1(cmbAccounts, "acctNumber");
-            col2Width = getDropDownWidthCol2(cmbAccounts, "acctName");
+            col1Width = getDropDownWidthCol1(cmbAccounts, "accountNumber");
+            col2Width = getDropDownWidthCol2(cmbAccounts, "accountName");
 
-            cmbAccounts.Splits[0].DisplayColumns["acctNumber"].Width = col1Width;
-            cmbAccounts.Splits[0].DisplayColumns["acctName"].Width = col2Width;
+            cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Width = col1Width;
+            cmbAccounts.Splits[0].DisplayColumns["accountName"].Width = col2Width;
             // The drop-down is as wide as both visible columns together, so the name is not cut
             // off.
             cmbAccounts.DropDownWidth = col1Width + col2Width;
@@ -52,32 +53,33 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // This sorts a copy of the accounts loaded by initCmbAccounts, so that method must run
             // first or coas is null.
-            coasAcctName = coas.OrderBy(x => x.acctName).ToList();
+            coasAcctName = coas.OrderBy(x => x.accountName).ToList();
 
             cmbDescription.DataSource = coasAcctName;
 
-            cmbDescription.Splits[0].DisplayColumns["acctID"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["divID"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
             cmbDescription.Splits[0].DisplayColumns["accountType"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["suspenseAccount"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["postingAccount"].Visible = false;
-            // acctNumber is hidden here, so only acctName shows in the drop-down.
-            cmbDescription.Splits[0].DisplayColumns["acctNumber"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["acctNumber"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
+            // accountNumber is hidden here, so only accountName shows in the drop-down.
+            cmbDescription.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
 
             // The two account combos swap value and display members: this one shows the name and
             // carries the number, while cmbAccounts shows the number and carries the name.
-            cmbDescription.ValueMember = "acctNumber";
-            cmbDescription.DisplayMember = "acctName";
+            cmbDescription.ValueMember = "accountNumber";
+            cmbDescription.DisplayMember = "accountName";
             cmbDescription.ColumnHeaders = false;
             cmbDescription.ExtendRightColumn = true;
 
             int col2Width = 0;
             // The width is measured on acctNumber, but it is applied to the visible acctName
             // column.
-            col2Width = getDropDownWidthCol2(cmbDescription, "acctNumber");
+            col2Width = getDropDownWidthCol2(cmbDescription, "accountNumber");
 
-            cmbDescription.Splits[0].DisplayColumns["acctName"].Width = col2Width;
+            cmbDescription.Splits[0].DisplayColumns["accountName"].Width = col2Width;
             cmbDescription.DropDownWidth = col2Width;
         }
 
@@ -88,21 +90,23 @@ namespace WindowsApplication_GL.Presentation_Layer
             depts = deptSpecialCase(depts);
 
             cmbDept.DataSource = depts;
-            cmbDept.Splits[0].DisplayColumns["fundID"].Visible = false;
-            cmbDept.Splits[0].DisplayColumns["deptNumber"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
+            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
 
-            cmbDept.ValueMember = "deptNumber";
-            cmbDept.DisplayMember = "deptName";
+            cmbDept.ValueMember = "departmentID";
+            cmbDept.DisplayMember = "departmentName";
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
 
             int col1Width = 0;
             int col2Width = 0;
-            col1Width = getDropDownWidthCol1(cmbDept, "deptNumber");
-            col2Width = getDropDownWidthCol2(cmbDept, "deptName");
+            col1Width = getDropDownWidthCol1(cmbDept, "departmentID");
+            col2Width = getDropDownWidthCol2(cmbDept, "departmentName");
 
-            cmbDept.Splits[0].DisplayColumns["deptNumber"].Width = col1Width;
-            cmbDept.Splits[0].DisplayColumns["deptName"].Width = col2Width;
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Width = col1Width;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = col2Width;
             cmbDept.DropDownWidth = col1Width + col2Width;
         }
 
@@ -123,28 +127,31 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 cmbVendorCode.DataSource = vendors;
                 cmbVendorCode.BackColor = Color.White;
-                cmbVendorCode.Splits[0].DisplayColumns["venAddress1"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venAddress2"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venState"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venZip"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venContactPerson"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venPhone"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venEmail"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venCity"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venFax"].Visible = false;
-                cmbVendorCode.Splits[0].DisplayColumns["venAttentionLine"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["comments"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["federalId"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["type1099"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["id"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["createDate"].Visible = false;
+                cmbVendorCode.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
                 cmbVendorCode.ValueMember = "vendorName";
-                cmbVendorCode.DisplayMember = "vendorCode";
+                cmbVendorCode.DisplayMember = "vendorID";
                 cmbVendorCode.ColumnHeaders = false;
                 cmbVendorCode.ExtendRightColumn = true;
 
                 int col1Width = 0;
                 int col2Width = 0;
-                col1Width = getDropDownWidthCol1(cmbVendorCode, "vendorCode");
+                col1Width = getDropDownWidthCol1(cmbVendorCode, "vendorID");
                 col2Width = getDropDownWidthCol2(cmbVendorCode, "vendorName");
 
-                cmbVendorCode.Splits[0].DisplayColumns["vendorCode"].Width = col1Width;
+                cmbVendorCode.Splits[0].DisplayColumns["vendorID"].Width = col1Width;
                 cmbVendorCode.Splits[0].DisplayColumns["vendorName"].Width = col2Width;
                 cmbVendorCode.DropDownWidth = col1Width + col2Width;
             }
@@ -157,9 +164,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             vendors = glc.populateMainVendors();
 
-            // This list is sorted by address line 1, not by name, and it replaces the vendors list
-            // that initCmbVendorCode sorted by name.
-            vendors = vendors.OrderBy(x => x.venAddress1).ToList();
+            // This list replaces the vendors list that initCmbVendorCode sorted by code.
+            vendors = vendors.OrderBy(x => x.vendorName).ToList();
 
             if (vendors.Count == 0)
             {
@@ -168,19 +174,22 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 cmbVendorName.DataSource = vendors;
                 cmbVendorName.BackColor = Color.White;
-                cmbVendorName.Splits[0].DisplayColumns["venAddress1"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venAddress2"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venState"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venZip"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venContactPerson"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venPhone"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venEmail"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venCity"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venFax"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["venAttentionLine"].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns["vendorCode"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["comments"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["federalId"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["type1099"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["vendorID"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["id"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["createDate"].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
-                cmbVendorName.ValueMember = "vendorCode";
+                cmbVendorName.ValueMember = "vendorID";
                 cmbVendorName.DisplayMember = "vendorName";
                 cmbVendorName.ColumnHeaders = false;
                 cmbVendorName.ExtendRightColumn = true;
@@ -297,7 +306,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         // The journal list was just reloaded, so the new journal is looked up by
                         // the id typed in the dialog. That id can differ from the text that was in
                         // the combo.
-                        JournalTable justAdded = journals.Find(ji => ji.journalID == frmAddNewGLJournal.txtJournal.Text);
+                        JournalTable justAdded = journals.Find(ji => ji.journalID == frmAddNewGLJournal.JournalID);
                         if (justAdded != null)
                         {
                             cmbJournal.Text = justAdded.journalID;
@@ -341,7 +350,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Only the first department whose number equals the configured custom check department
             // is removed. The list passed in is changed in place and also returned.
-            int index = departments.FindIndex(d => d.deptNumber == VeltaTec.customGLCheckDepartment);
+            int index = departments.FindIndex(d => d.departmentID == VeltaTec.customGLCheckDepartment);
             if (index != -1) departments.RemoveAt(index);
             return departments;
         }

@@ -177,10 +177,10 @@ namespace WindowsApplication_GL.Presentation_Layer
         private MainCheckRegisterTable getCheckRegisterDataFromForm()
         {
             MainCheckRegisterTable mcr = new MainCheckRegisterTable();
-            // List.Find returns null when no account has this exact name, and reading .id then
-            // throws NullReferenceException. The same lookup is repeated wherever the GL account
-            // is needed.
-            mcr.idCheckingAccount = mainCheckingAccounts.Find(q => q.checkingAccountName == '\0' + "GENERAL LEDGER").id;
+            // List.Find returns null when the chosen checking account is not in the list, and reading
+            // .id then throws NullReferenceException. The same lookup is repeated wherever the
+            // account is needed.
+            mcr.idCheckingAccount = mainCheckingAccounts.Find(q => q.id == idMainCheckingAccount).id;
             mcr.memoCheck = txtCheckMemo.Text;
             mcr.checkNumber = txtCheckNumber.Text;
             mcr.checkDate = (DateTime)dateEditCheckDate.Value;
@@ -202,7 +202,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             mcr = glc.populateMainCheckRegister(idCheckRegister);
             if (mcr != null)
             {
-                mcr.idCheckingAccount = mainCheckingAccounts.Find(q => q.checkingAccountName == '\0' + "GENERAL LEDGER").id;
+                mcr.idCheckingAccount = mainCheckingAccounts.Find(q => q.id == idMainCheckingAccount).id;
                 mcr.memoCheck = txtCheckMemo.Text;
                 mcr.checkNumber = txtCheckNumber.Text;
                 mcr.checkDate = (DateTime)dateEditCheckDate.Value;
@@ -325,7 +325,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             LedgerDetailsTable ledgerDetail = new LedgerDetailsTable();
             ledgerDetail.amount = addTotalAmount(grdDebit);
             ledgerDetail.credit = true;
-            ledgerDetail.idAccount = mainCheckingAccounts.Find(q => q.checkingAccountName == '\0' + "GENERAL LEDGER").idChartOfAccounts;
+            ledgerDetail.idAccount = mainCheckingAccounts.Find(q => q.id == idMainCheckingAccount).idChartOfAccounts;
             ledgerDetail.idLedger = idLedger;
             ledgerDetails.Add(ledgerDetail);
             return ledgerDetails;
@@ -414,7 +414,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The credit line holds the full debit total, which keeps the entry balanced.
             cr.amount = addTotalAmount(grdDebit);
             cr.credit = true;
-            cr.idAccount = mainCheckingAccounts.Find(q => q.checkingAccountName == '\0' + "GENERAL LEDGER").idChartOfAccounts;
+            cr.idAccount = mainCheckingAccounts.Find(q => q.id == idMainCheckingAccount).idChartOfAccounts;
             cr.idLedger = ledger.id;
             ledgerDetails.Add(cr);
 
@@ -441,7 +441,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // FirstOrDefault gives null when the ledger has no stored credit line, and the next
             // line then throws.
             LedgerDetailsTable cr = glc.populateLedgerDetailsByIdLedger(ledger.id).Where(q => q.credit == true).FirstOrDefault();
-            cr.idAccount = mainCheckingAccounts.Find(q => q.checkingAccountName == '\0' + "GENERAL LEDGER").idChartOfAccounts;
+            cr.idAccount = mainCheckingAccounts.Find(q => q.id == idMainCheckingAccount).idChartOfAccounts;
             // Rows with an id already exist and are updated. Rows with id 0 are new and are
             // inserted.
             List<LedgerDetailsTable> ledgerUpdate = ledgerDetails.FindAll(q => q.id != 0);

@@ -29,14 +29,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             // prior values
             LedgerTable ledgerEntryPriorValues = glc.populateLedger(ledgerEntry.id);
             MainCheckRegisterTable checkPriorValues = glc.populateMainCheckRegister(ledgerEntryPriorValues.idMainCheckRegister);
-            // The bank line (entityType "main") is left out of the prior values, so the change
+            // The bank line (the credit line) is left out of the prior values, so the change
             // test compares only the detail lines the user edits in the grid.
-            List<LedgerDetailsTable> currentLedgerDetailsPriorValues = glc.populateLedgerDetailsByIdLedger(ledgerEntryPriorValues.id).Where(ld => ld.entityType != "main").ToList();
+            List<LedgerDetailsTable> currentLedgerDetailsPriorValues = glc.populateLedgerDetailsByIdLedger(ledgerEntryPriorValues.id).Where(ld => !ld.credit).ToList();
             // current values
             // new object for ledger details
             List<LedgerDetailsTable> currentLedgerDetails = createLedgerDetailsEntry(ledgerEntry.id);
             // ledger detail for the bank account
-            LedgerDetailsTable bankRelatedLdgrDtl_1 = glc.populateLedgerDetailsByIdLedger(ledgerEntry.id).Where(ld => ld.entityType == "main").FirstOrDefault();
+            LedgerDetailsTable bankRelatedLdgrDtl_1 = glc.populateLedgerDetailsByIdLedger(ledgerEntry.id).Where(ld => ld.credit).FirstOrDefault();
 
             // check if anything has changed first before updating everything
             ledgerChanged = LedgerEntriesChanged(ledgerEntry, ledgerEntryPriorValues, currentLedgerDetails,

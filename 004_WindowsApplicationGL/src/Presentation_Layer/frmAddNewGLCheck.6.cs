@@ -304,7 +304,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             MainVendorTable vendor = null;
             if (this.cmbVendorCode.Text != "")
             {
-                vendor = vendors.Find(x => x.vendorCode == this.cmbVendorCode.Text);
+                vendor = vendors.Find(x => x.vendorID == this.cmbVendorCode.Text);
                 if (vendor == null)
                 {
                     MessageBox.Show("Invalid Vendor Setup", "Missing/Incomplete Entries", 
@@ -343,7 +343,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                             return true;
                         }
                         
-                        coa = coas.Find(x => x.accountNo == validStr);
+                        coa = coas.Find(x => x.accountNumber.ToString() == validStr);
                         if (coa == null)
                         {
                             MessageBox.Show("Account number does not exist on Setup > Chart of Accounts!", "Invalid Entry", 
@@ -523,7 +523,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             bool errorOccured = false;
             if (this.cmbJournal.Text != "")
             {
-                journal = journals.Find(x => x.journal == this.cmbJournal.Text);
+                journal = journals.Find(x => x.journalID == this.cmbJournal.Text);
                 if (journal == null)
                 {
                     MessageBox.Show("Invalid Journal Setup", "Missing/Incomplete Entries", 

@@ -92,7 +92,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Checks run in this order and stop at the first failure. isDateBefore asks the user a
             // question, so the later checks run only after the user accepts an early date.
             // isCheckingAccountIdMissing must stay ahead of the amount check and the check setup,
-            // which look up the account by checkingAccountId.
+            // which look up the account by idMainCheckingAccount.
             if (isCmbCheckingAccountInvalid()) return true;
             else if (isCmbCheckingAccountEmpty()) return true;
             else if (isTxtCheckNumberEmpty()) return true;
@@ -318,7 +318,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Find returns null when no account matches, and the next line would then throw. The
             // account must already have been checked in verifyFrmAddNewGLCheck.
-            MainCheckingAccountsTable mainCheckingAccount = mainCheckingAccounts.Find(x => x.checkingAccountId == checkingAccountId);
+            MainCheckingAccountsTable mainCheckingAccount = mainCheckingAccounts.Find(x => x.id == idMainCheckingAccount);
 
             glPrintChecks.businessName = mainCheckingAccount.compInfo1;
             glPrintChecks.businessAddress = mainCheckingAccount.compInfo2 + Environment.NewLine + mainCheckingAccount.compInfo3 + Environment.NewLine + mainCheckingAccount.compInfo4;
@@ -458,7 +458,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<GLPrintChecksTable> result = new List<GLPrintChecksTable>();
             GLPrintChecksTable glPrintChecks = new GLPrintChecksTable();
 
-            MainCheckingAccountsTable mainCheckingAccount = mainCheckingAccounts.Find(x => x.checkingAccountId == checkingAccountId);
+            MainCheckingAccountsTable mainCheckingAccount = mainCheckingAccounts.Find(x => x.id == idMainCheckingAccount);
 
             glPrintChecks.businessName = mainCheckingAccount.compInfo1;
             glPrintChecks.businessAddress = mainCheckingAccount.compInfo2 + Environment.NewLine + mainCheckingAccount.compInfo3 + Environment.NewLine + mainCheckingAccount.compInfo4;

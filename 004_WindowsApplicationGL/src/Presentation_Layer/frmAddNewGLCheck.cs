@@ -302,8 +302,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             masterEntriesTmp = masterEntries.FindAll(delegate (GLMasterTable p)
             {
-                return (p.idChartOfAccount == idChartOfAccounts
-                    && p.year == year);
+                return (p.idChartOfAccounts == idChartOfAccounts
+                    && p.beginningYear == year);
             });
 
             if (masterEntriesTmp.Count != 0)
@@ -410,7 +410,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             glEntries = glc.populateGLEntries(options);
 
             // Calculate the account balance;
-            acctBalance = glEntries.Sum(p => p.glDebitAmount - p.glCreditAmount);
+            acctBalance = glEntries.Sum(p => p.debitAmount - p.creditAmount);
 
             // Gets the opening balance for the starting date year;
             openingBalance = glc.populateOpeningBalance((int)options.startDate.Value.Year, idCOA, 0);
@@ -523,17 +523,17 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbJournal.DataSource = journals;
             cmbJournal.Splits[0].DisplayColumns["id"].Visible = false;
             cmbJournal.ValueMember = "id";
-            cmbJournal.DisplayMember = "JournalFullDesc";
+            cmbJournal.DisplayMember = "journalID";
             cmbJournal.ColumnHeaders = false;
             cmbJournal.ExtendRightColumn = true;
 
             // The drop-down width is the sum of the two visible column widths, so neither column
             // is cut off.
-            int startDropDownWidthCol1 = this.getDropDownWidthCol1(this.cmbJournal, "JournalFullDesc");
-            int startDropDownWidthCol2 = this.getDropDownWidthCol2(this.cmbJournal, "JournalDescription");
+            int startDropDownWidthCol1 = this.getDropDownWidthCol1(this.cmbJournal, "journalID");
+            int startDropDownWidthCol2 = this.getDropDownWidthCol2(this.cmbJournal, "journalName");
 
-            cmbJournal.Splits[0].DisplayColumns["JournalFullDesc"].Width = startDropDownWidthCol1;
-            cmbJournal.Splits[0].DisplayColumns["JournalDescription"].Width = startDropDownWidthCol2;
+            cmbJournal.Splits[0].DisplayColumns["journalID"].Width = startDropDownWidthCol1;
+            cmbJournal.Splits[0].DisplayColumns["journalName"].Width = startDropDownWidthCol2;
 
             cmbJournal.DropDownWidth = startDropDownWidthCol1 + startDropDownWidthCol2;
 
@@ -559,34 +559,32 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbCheckingAccount.DataSource = mainCheckingAccounts;
             // Only bankName stays visible in the drop-down. Every other column of the
             // checking-account record is hidden.
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankAccountPrefix"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bankAccountNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["balance"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["outstanding"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["overdraft"].Visible = false;
-
-            cmbCheckingAccount.Splits[0].DisplayColumns["lastReconciledDate"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["sortCodeA"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["sortCodeB"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["sortCodeC"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["address1"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["address2"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["zip"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["recipInfo"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["isManualChk"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["minSecurityLevel"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["idFedRoutingNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["offsetAccountUnsegmentedUnit"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["offsetAccountIDInt"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["offsetAccountSubDetail"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["statementDate"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["printCompany"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["printCity"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["printState"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["printOnBlankCheck"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkFormatAP"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkFormatPR"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["lastCheckNumber"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["compInfo1"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["compInfo2"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["compInfo3"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["compInfo4"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["compInfo5"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo1"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo2"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo3"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo4"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo5"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["routingNumber"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["oldAccountID"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["accountBalance"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkMICR"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkPrintDollarSign"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["changedDate"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["glSignatureId"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["glSpecialCheck"].Visible = false;
 
             cmbCheckingAccount.ValueMember = "id";
             cmbCheckingAccount.ColumnHeaders = false;

@@ -68,7 +68,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbVendorCode()
         {
             vendors = glc.populateMainVendors();
-            vendors = vendors.OrderBy(v => v.vendorCode).ToList();
+            vendors = vendors.OrderBy(v => v.vendorID).ToList();
             // With no vendors the combo keeps its old DataSource. The column setup below would
             // otherwise look up columns on an empty binding.
             if (vendors.Count == 0)
@@ -105,7 +105,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             vendors = glc.populateMainVendors();
             // Both vendor combos reload the full list into the same field, so vendors ends up
             // ordered by whichever init ran last.
-            vendors = vendors.OrderBy(v => v.description).ToList();
+            vendors = vendors.OrderBy(v => v.vendorName).ToList();
             if (vendors.Count == 0)
             {
                 return;
@@ -188,7 +188,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Only the first description that equals "N/A" exactly is removed, and the match is
             // case-sensitive.
-            int index = departments.FindIndex(dept => dept.description.Equals("N/A"));
+            int index = departments.FindIndex(dept => dept.departmentName.Equals("N/A"));
             if (index != -1)
 
                 departments.RemoveAt(index);

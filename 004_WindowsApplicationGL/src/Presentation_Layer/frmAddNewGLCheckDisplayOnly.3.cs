@@ -44,7 +44,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         grdDebit[i, "Debit"] = vendorDetail.amount.ToString("0.00");
                         dept = depts.Find(delegate(MainDepartmentsTable a)
                         {
-                            return (a.departmentID == vendorDetail.departmentID);
+                            return (a.id == vendorDetail.departmentID);
                         });
 
                         if (dept != null)

@@ -79,7 +79,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The typed text is parsed to a float and turned back into a string before matching,
             // so "0100" becomes "100" and "100.0" becomes "100". Only chart entries whose
             // accountNumber is stored in that same short form will match.
-            ChartOfAccountsTable foundCoa = this.coas.Find((ChartOfAccountsTable e) => e.accountNumber == accountNumber.ToString());
+            ChartOfAccountsTable foundCoa = this.coas.Find((ChartOfAccountsTable e) => e.accountNumber.ToString() == accountNumber.ToString());
             if (foundCoa != null)
             {
                 grd.SetData(grd.Row, "accountNumber", foundCoa.accountNumber);
@@ -113,7 +113,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                             // After the new account is added, the list is reloaded and searched
                             // again by the combo text. If nothing matches, the row is left
                             // unchanged.
-                            ChartOfAccountsTable coa = this.coas.Find((ChartOfAccountsTable e) => e.accountNumber == cmbAccounts.Text);
+                            ChartOfAccountsTable coa = this.coas.Find((ChartOfAccountsTable e) => e.accountNumber.ToString() == cmbAccounts.Text);
                             if (coa != null)
                             {
                                 grd.SetData(grd.Row, "accountNumber", (coa as ChartOfAccountsTable).accountNumber);

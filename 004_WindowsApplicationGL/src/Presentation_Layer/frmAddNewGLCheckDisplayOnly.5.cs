@@ -112,7 +112,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // code.
             if (cmbVendorCode.Text != "")
             {
-                MainVendorTable mvt = vendors.Find(ven => ven.vendorCode == cmbVendorCode.Text);
+                MainVendorTable mvt = vendors.Find(ven => ven.vendorID == cmbVendorCode.Text);
 
                 if (mvt == null)
                 {
@@ -158,7 +158,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                         // The account must exist in the chart of accounts. The saved value is
                         // still taken from the grid.
-                        coa = coas.Find(ca => ca.accountNumber == validStr);
+                        coa = coas.Find(ca => ca.accountNumber.ToString() == validStr);
 
                         // This is just to check that the account number exists, the account will be read from the grid not the ChartOfAccounts list
                         if (coa == null)

@@ -210,7 +210,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             MainVendorTable vendor = vendors.Find(
                 delegate(MainVendorTable a) {
-                    return a.id == ledger.vendorItemNb;
+                    return a.id == ledger.idVendor;
                 }
                 );
 
@@ -294,7 +294,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             glm = masterEntries.FindAll(
                 delegate(GLMasterTable a) {
-                    return (a.idAccount == idChartOfAccounts && a.fiscalYear == year);
+                    return (a.idChartOfAccounts == idChartOfAccounts && a.beginningYear == year);
                 }
                 );
 
@@ -350,7 +350,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             glEntries = glc.populateGLEntries(options);
 
             // sumamos el total y le sumamos el balance en el glmaster table
-            totalBalance = glEntries.Sum(c => c.debit - c.credit) + getOpeningBalanceFromGLMaster(idCOA, almostToday.Year);            
+            totalBalance = glEntries.Sum(c => c.debitAmount - c.creditAmount) + getOpeningBalanceFromGLMaster(idCOA, almostToday.Year);            
 
             return totalBalance;
         }

@@ -42,7 +42,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             vendors = glc.populateMainVendors();
             // Sorted by code so the code picker lists in code order; initCmbVendorName later
             // replaces this field with a name-sorted list.
-            vendors = vendors.OrderBy(vendor => vendor.vendorCode).ToList();
+            vendors = vendors.OrderBy(vendor => vendor.vendorID).ToList();
             // With no vendors the combo is left unbound; the hidden-column lines below would
             // otherwise index columns that do not exist.
             if (vendors.Count == 0) { return; }

@@ -47,7 +47,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		}
 		}
 		if(this.cmbJournal.Text!=string.Empty)ledger.idJournal=journals.Find(delegate(JournalTable j) {
-            return j.code==this.cmbJournal.Text;
+            return j.journalID==this.cmbJournal.Text;
         }).id;
 		ledger.totalAmount=decimal.Parse(this.txtDebitTotalAmount.Text);
 		ledger.additionalEntryDesc=this.txtEntryDescription.Text;
@@ -101,7 +101,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 		}
 		}
-		if (this.cmbJournal.Text != string.Empty) ledger.idJournal = journals.Find(j => j.code == this.cmbJournal.Text).id;
+		if (this.cmbJournal.Text != string.Empty) ledger.idJournal = journals.Find(j => j.journalID == this.cmbJournal.Text).id;
 		ledger.totalAmount = decimal.Parse(this.txtDebitTotalAmount.Text);
 		ledger.additionalEntryDesc = this.txtEntryDescription.Text;
 		return ledger;}
@@ -136,7 +136,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		}
 		// Find returns null when no journal has this code, and reading id then throws.
 		if(this.cmbJournal.Text!=string.Empty)ledger.idJournal=journals.Find(delegate(JournalTable j) {
-            return j.code==this.cmbJournal.Text;
+            return j.journalID==this.cmbJournal.Text;
         }).id;
 		// Throws when the debit total box is empty or not a number.
 		ledger.totalAmount=decimal.Parse(this.txtDebitTotalAmount.Text);

@@ -241,7 +241,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (accountNumStr != String.Empty)
                     cmbAccountCurrentPosition = coas.FindIndex(delegate(ChartOfAccountsTable coa)
                                                           {
-                                                              return coa.account_number == accountNumStr;
+                                                              return coa.accountNumber.ToString() == accountNumStr;
                                                           });
             }
         }
@@ -463,7 +463,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // when no code is entered.
                     currentVendor = vendors.Find(delegate(MainVendorTable vendor)
                                                  {
-                                                     return vendor.vendor_code == cmbVendorCode.Text;
+                                                     return vendor.vendorID == cmbVendorCode.Text;
                                                  });
                     if (currentVendor != null)
                         glInputFieldValues.idVendor = currentVendor.id;
@@ -481,7 +481,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (cmbJournal.Text != string.Empty)
                 {
                     JournalTable currentJournal = journals.Find(delegate(JournalTable journal)
-                                                                { return journal.journal_code == cmbJournal.Text; });
+                                                                { return journal.journalID == cmbJournal.Text; });
 
                     if (currentJournal != null)
                         glInputFieldValues.idJournal = currentJournal.id;
@@ -539,7 +539,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             frmAddNewMainVendor frmVendor = null;
 
             MainVendorTable currentVendor = vendors.Find(delegate(MainVendorTable vendor)
-                                                         { return vendor.vendor_code == cmbVendorCode.Text; });
+                                                         { return vendor.vendorID == cmbVendorCode.Text; });
             if(currentVendor != null)
                 frmVendor = new frmAddNewMainVendor(currentVendor.id); // A vendor is selected then display that vendor
             else
@@ -574,7 +574,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Find returns null when the code matches no vendor, and the next line then throws, so
             // a matching vendor code is required here.
             MainVendorTable currentVendor = vendors.Find(delegate(MainVendorTable vendor)
-                                                         { return vendor.vendor_code == cmbVendorCode.Text; });
+                                                         { return vendor.vendorID == cmbVendorCode.Text; });
 
 
             frmAddNewMainVendor frmVendor = new frmAddNewMainVendor(currentVendor.id);

@@ -403,7 +403,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // The vendor code must match a vendor_id exactly; an empty code passes without a
                 // lookup.
-                MainVendorTable findCmbVendor = vendors.Find(m => m.vendor_id == cmbVendorCode.Text);
+                MainVendorTable findCmbVendor = vendors.Find(m => m.vendorID == cmbVendorCode.Text);
                 //if its null ...
                 if (findCmbVendor == null)
                 {
@@ -426,7 +426,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             //validate journals combo box
             if (cmbJournal.Text != "")
             {
-                findTheRecord = journals.Find(m => m.name == cmbJournal.Text);
+                findTheRecord = journals.Find(m => m.journalID == cmbJournal.Text);
                 if (findTheRecord == null)
                 {
                     MessageBox.Show("You have selected an unrecognized journal - " + '"' + cmbJournal.Text + '"' + " - \n" +
@@ -473,7 +473,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         }
                         // The account must exactly match an AccountNumber in the loaded chart of
                         // accounts after parsing.
-                        findTheAccount = coas.Find(m => m.AccountNumber == validStr);
+                        findTheAccount = coas.Find(m => m.accountNumber.ToString() == validStr);
                         if (findTheAccount == null)
                         {
                             MessageBox.Show("Account  " + '"' + validStr + '"' + " not found in our chart of accounts " +

@@ -120,7 +120,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             String accountNumStr = cmbAccounts.Text;
             if(accountNumStr != String.Empty)
-                cmbAccountCurrentPosition = coas.FindIndex(c => c.AccountNum == Convert.ToInt32(accountNumStr));
+                cmbAccountCurrentPosition = coas.FindIndex(c => c.accountNumber == Convert.ToInt32(accountNumStr));
         }
 
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]

@@ -295,7 +295,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                    glc.populateLedgerDetailsByIdLedger(idLedger);
 
       // Any reconciled detail line marks the whole entry as cleared at the bank.
-      LedgerDetailsTable aDetail = ledgerDetails.Find(m => m.reconciled == true );
+      LedgerDetailsTable aDetail = ledgerDetails.Find(m => m.cleared == true );
 
       if (aDetail != null)
         chkBoxClearedBank.Checked = true;
@@ -322,7 +322,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
       // When the vendor id does not match a known vendor, the free-text vendor description is
       // shown in the name field instead.
-      var vendorMatched = vendors.Find(m => m.id == l.vendorId);
+      var vendorMatched = vendors.Find(m => m.id == l.idVendor);
       if (vendorMatched != null)
       {
         cmbVendorCode.SelectedValue = vendorMatched.id;

@@ -24,6 +24,9 @@ namespace WindowsApplication_GL.Presentation_Layer
     {
         private long idJournal;
 
+        /// <summary>The journal ID typed (or given) in the dialog.</summary>
+        public string JournalID { get { return txtJournalID.Text; } }
+
         private System.ComponentModel.IContainer components = null;
         private C1InputPanel c1InputPanel1;
         private C1Button btnCancel;

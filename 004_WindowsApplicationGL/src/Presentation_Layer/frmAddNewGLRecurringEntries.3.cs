@@ -19,7 +19,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbVendorCode()
         {
             vendors = glc.populateMainVendors();
-            vendors = vendors.OrderBy(itm => itm.VendorCode).ToList();
+            vendors = vendors.OrderBy(itm => itm.vendorID).ToList();
             cmbVendorCode.DataSource = vendors;
 
             cmbVendorCode.BackColor = Color.White;
@@ -58,7 +58,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // This refetch overwrites the shared vendors field in name order. Whichever vendor
             // init runs last decides the order of that field.
             vendors = glc.populateMainVendors();
-            vendors = vendors.OrderBy(itm => itm.VendorName).ToList();
+            vendors = vendors.OrderBy(itm => itm.vendorName).ToList();
             // With no vendors the combo is left unbound and unstyled.
             if (vendors.Count == 0)
             {
@@ -145,7 +145,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbDescriptions()
         {
             coasAcctName = new List<ChartOfAccountsTable>();
-            coasAcctName = coas.OrderBy(itm => itm.AcctName).ToList();
+            coasAcctName = coas.OrderBy(itm => itm.accountName).ToList();
             cmbDescription.DataSource = coasAcctName;
             cmbDescription.Splits[0].DisplayColumns[Constants.entryNum].Visible = false;
             cmbDescription.Splits[0].DisplayColumns[Constants.refNum].Visible = false;
@@ -236,7 +236,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private List<MainDepartmentsTable> deptSpecialCase(List<MainDepartmentsTable> departments)
         {
-            int deptIndex = departments.FindIndex(dept => dept.DeptNum == "9999");
+            int deptIndex = departments.FindIndex(dept => dept.departmentID == "9999");
             if (deptIndex != -1) departments.RemoveAt(deptIndex);
             return departments;
         }

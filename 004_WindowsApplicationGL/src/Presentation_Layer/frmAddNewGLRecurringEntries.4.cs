@@ -288,7 +288,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     gl.idVendor = vendor.id;
                 }
             }
-            if (cmbJournal.Text != string.Empty) gl.idJournal = journals.Find(x => x.journal == cmbJournal.Text).id;
+            if (cmbJournal.Text != string.Empty) gl.idJournal = journals.Find(x => x.journalID == cmbJournal.Text).id;
             // The total always comes from the debit total box. decimal.Parse throws if the box
             // does not hold a number.
             gl.totalAmount = decimal.Parse(txtDebitTotalAmount.Text);

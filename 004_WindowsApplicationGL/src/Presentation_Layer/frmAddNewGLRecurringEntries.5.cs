@@ -19,7 +19,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 JournalTable journalTable = journals.Find(delegate (JournalTable j)
                 {
-                    return j.journalCode == cmbJournal.Text;
+                    return j.journalID == cmbJournal.Text;
                 });
 
                 if (journalTable == null)

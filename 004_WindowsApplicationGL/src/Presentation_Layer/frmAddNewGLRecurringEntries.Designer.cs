@@ -102,7 +102,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         }
                         else
                         {
-                            coaLedger = coas.Find(c => c.accountNumber == validStr);
+                            coaLedger = coas.Find(c => c.accountNumber.ToString() == validStr);
                             if (coaLedger == null)
                             {
                                 MessageBox.Show("This '1 GL Account Number' is not found in list check again.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error);
@@ -421,7 +421,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             record.checkNumber = txtCheckNumber.Text;
             MainVendorTable vendor = null;
             if (cmbVendorCode.Text != string.Empty) {
-                vendor = vendors.Find(x => x.vendorCode == cmbVendorCode.Text);
+                vendor = vendors.Find(x => x.vendorID == cmbVendorCode.Text);
                 if (vendor != null)
                 {
                     cmbVendorName.Text = vendor.vendorName;
@@ -435,7 +435,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
             }
             if (cmbJournal.Text != string.Empty)
-                record.idJournal = journals.Find(x => x.journalCode == cmbJournal.Text).id;
+                record.idJournal = journals.Find(x => x.journalID == cmbJournal.Text).id;
             record.totalAmount = decimal.Parse(txtDebitTotalAmount.Text);
             record.additionalEntryDesc = txtEntryDescription.Text;
             return record;

@@ -36,7 +36,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<BankRecTable> notCleared = accountsNotCleared.FindAll
                     (delegate(BankRecTable bankReconcilation)
                     {
-                        return ((bankReconcilation.idGLAccount == options.idChartOfAccounts) &&
+                        return ((bankReconcilation.idChartOfAccounts == options.idChartOfAccounts) &&
                             ((bankReconcilation.entryDate >= startDate) &&
                             (bankReconcilation.entryDate <= options.endDate.Value)));
                     });
@@ -64,7 +64,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal totalDebits = accountsForCOABalances.FindAll
             (delegate(BankRecTable bankReconcilation)
             {
-                return ((bankReconcilation.idGLAccount == options.idChartOfAccounts) &&
+                return ((bankReconcilation.idChartOfAccounts == options.idChartOfAccounts) &&
                     ((bankReconcilation.entryDate >= startDate) &&
                     (bankReconcilation.entryDate <= options.endDate.Value)) &&
                     (bankReconcilation.glMasterType == "JE"));
@@ -84,7 +84,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal totalCredits = accountsForCOABalances.FindAll
             (delegate(BankRecTable bankReconcilation)
             {
-                return ((bankReconcilation.idGLAccount == options.idChartOfAccounts) &&
+                return ((bankReconcilation.idChartOfAccounts == options.idChartOfAccounts) &&
                     ((bankReconcilation.entryDate >= startDate) &&
                     (bankReconcilation.entryDate <= options.endDate.Value)) &&
                     (bankReconcilation.glMasterType == "AC"));
@@ -104,7 +104,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<GLMasterTable> shortList = null;
             shortList = masterTableEntries.FindAll(delegate(GLMasterTable master)
                 {
-                    return ((master.idGLAccount == idChartOfAccounts) && (master.FiscalYear == year));
+                    return ((master.idChartOfAccounts == idChartOfAccounts) && (master.beginningYear == year));
                 }
             );
             
@@ -357,11 +357,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Only the exact value "Y" counts as cleared. Any other value, including null, adds
             // the amount to the outstanding total.
             txtPlusDepositsNotClearedValue = (from entry in bankReconcilationDebitEntries
-                                          where entry.cleared != "Y" 
+                                          where entry.cleared != true 
                                           select entry.debitAmount).Sum();
 
             txtMinusChecksNotClearedValue = (from entry in bankReconcilationCreditEntries 
-                                              where entry.cleared != "Y" 
+                                              where entry.cleared != true 
                                               select entry.creditAmount).Sum();
 
 

@@ -556,13 +556,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     if (grdBankReconcilationDebits.Cols[1].Sort.ToString() != "Ascending")
                     {
-                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return x1.date.CompareTo(y1.date); });
+                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return Nullable.Compare(x1.entryDate, y1.entryDate); });
 
                         orderDebits = SortFlags.Ascending;
                     }
                     else if (grdBankReconcilationDebits.Cols[1].Sort.ToString() == "Ascending")
                     {
-                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return y1.date.CompareTo(x1.date); });
+                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return Nullable.Compare(y1.entryDate, x1.entryDate); });
 
                         orderDebits = SortFlags.Descending;
                     }
@@ -575,7 +575,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         // String.CompareTo is used here, so an entry with a null payee as x1
                         // throws a NullReferenceException; the other columns compare value-type
                         // fields and have no such case.
-                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return x1.payee.CompareTo(y1.payee); });
+                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return x1.vendorDescription.CompareTo(y1.vendorDescription); });
 
                         // Only the payee column asks the grid to draw the ascending sort glyph;
                         // the other columns change order without it.
@@ -585,7 +585,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     }
                     else if (grdBankReconcilationDebits.Cols[2].Sort.ToString() == "Ascending")
                     {
-                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return y1.payee.CompareTo(x1.payee); });
+                        this.bankReconcilationDebitEntries.Sort(delegate(BankRecTable x1, BankRecTable y1) { return y1.vendorDescription.CompareTo(x1.vendorDescription); });
 
                         orderDebits = SortFlags.Descending;
                     }

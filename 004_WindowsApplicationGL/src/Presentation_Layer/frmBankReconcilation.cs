@@ -204,7 +204,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             accountsNotCleared = getAccountsNotCleared(options);
             // Entries from all accounts are merged first and then sorted by transaction date, so
             // the grids show them in date order rather than grouped by account.
-            accountsNotCleared = accountsNotCleared.OrderBy(item => item.transDate).ToList();
+            accountsNotCleared = accountsNotCleared.OrderBy(item => item.entryDate).ToList();
 
             // This must run after savedOptions is assigned, because getAccountsReadFromFile writes
             // to savedOptions. It also fills options.fileInProgress, which processDataUsedByForm
@@ -502,7 +502,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             endDate = new DateTime(endDate.Year, endDate.Month, DateTime.DaysInMonth(endDate.Year, endDate.Month));
 
             decimal actGLEntries = 0.00M;
-            actGLEntries = accountsForCOABalances.FindAll(item => item.transDate >= startDate && item.transDate <= endDate).Sum(item => item.amount);
+            actGLEntries = accountsForCOABalances.FindAll(item => item.entryDate >= startDate && item.entryDate <= endDate).Sum(item => item.amount);
 
             return actGLEntries;
         }

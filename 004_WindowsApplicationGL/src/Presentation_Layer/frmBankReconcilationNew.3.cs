@@ -252,7 +252,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationDebitEntries.Sort(
                             (BankRecTable x, BankRecTable y) =>
                             {
-                                return x.reference.CompareTo(y.reference);
+                                return x.vendorDescription.CompareTo(y.vendorDescription);
                             }
                         );
                         // Only this column sets the sort glyph explicitly. The other columns rely
@@ -267,7 +267,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationDebitEntries.Sort(
                             (BankRecTable y, BankRecTable x) =>
                             {
-                                return x.reference.CompareTo(y.reference);
+                                return x.vendorDescription.CompareTo(y.vendorDescription);
                             }
                         );
                         orderDebits = C1.Win.C1FlexGrid.SortFlags.Descending;
@@ -282,7 +282,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationDebitEntries.Sort(
                             (BankRecTable x, BankRecTable y) =>
                             {
-                                return x.timeStamp.CompareTo(y.timeStamp);
+                                return Nullable.Compare(x.timeStamp, y.timeStamp);
                             }
                         );
                         orderDebits = C1.Win.C1FlexGrid.SortFlags.Ascending;
@@ -294,7 +294,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationDebitEntries.Sort(
                             (BankRecTable y, BankRecTable x) =>
                             {
-                                return x.timeStamp.CompareTo(y.timeStamp);
+                                return Nullable.Compare(x.timeStamp, y.timeStamp);
                             }
                         );
                         orderDebits = C1.Win.C1FlexGrid.SortFlags.Descending;
@@ -386,7 +386,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationCreditEntries.Sort(
                             (BankRecTable x, BankRecTable y) =>
                             {
-                                return x.reference.CompareTo(y.reference);
+                                return x.vendorDescription.CompareTo(y.vendorDescription);
                             }
                         );
                         // Only the reference column sets the sort glyph explicitly on this grid.
@@ -399,7 +399,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationCreditEntries.Sort(
                             (BankRecTable y, BankRecTable x) =>
                             {
-                                return x.reference.CompareTo(y.reference);
+                                return x.vendorDescription.CompareTo(y.vendorDescription);
                             }
                         );
                         orderCredits = C1.Win.C1FlexGrid.SortFlags.Descending;
@@ -414,7 +414,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationCreditEntries.Sort(
                             (BankRecTable x, BankRecTable y) =>
                             {
-                                return x.timeStamp.CompareTo(y.timeStamp);
+                                return Nullable.Compare(x.timeStamp, y.timeStamp);
                             }
                         );
                         orderCredits = C1.Win.C1FlexGrid.SortFlags.Ascending;
@@ -425,7 +425,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationCreditEntries.Sort(
                             (BankRecTable y, BankRecTable x) =>
                             {
-                                return x.timeStamp.CompareTo(y.timeStamp);
+                                return Nullable.Compare(x.timeStamp, y.timeStamp);
                             }
                         );
                         orderCredits = C1.Win.C1FlexGrid.SortFlags.Descending;

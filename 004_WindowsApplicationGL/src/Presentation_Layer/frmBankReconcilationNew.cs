@@ -277,7 +277,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<GLMasterTable> masterTableEntriesForAccount = null;
 
             masterTableEntriesForAccount = masterTableEntries.FindAll(gl => gl.idChartOfAccounts == idChartOfAccounts
-                                                                   && gl.year == year);
+                                                                   && gl.beginningYear == year);
             if (masterTableEntriesForAccount.Count != 0)
             {
 

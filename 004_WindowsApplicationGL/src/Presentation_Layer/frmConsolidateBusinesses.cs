@@ -422,7 +422,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             int index = departments.FindIndex(delegate(MainDepartmentsTable obj)
             {
-                return obj.departmentId == StringDecoder.Decode(11801543821704);
+                return obj.departmentID == StringDecoder.Decode(11801543821704);
             });
             if (index != -1)
                 departments.RemoveAt(index);

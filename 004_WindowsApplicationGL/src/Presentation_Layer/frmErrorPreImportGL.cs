@@ -635,7 +635,7 @@ public class frmErrorPreImportGL : C1RibbonForm
     this.grdROA.Size = new System.Drawing.Size(352, 262);
     this.grdROA.StyleInfo = componentResourceManager.GetString("grdROA.StyleInfo");
     this.grdROA.TabIndex = 168;
-    this.grdROA.VisualStyle = VisualStyle.Office2007Blue;
+    this.grdROA.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
     this.lblCOAs.BackColor = System.Drawing.Color.Transparent;
     this.lblCOAs.Font = new System.Drawing.Font("Verdana", 9f, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, (byte) 0);
     this.lblCOAs.Location = new System.Drawing.Point(10, 23);
@@ -662,7 +662,7 @@ public class frmErrorPreImportGL : C1RibbonForm
     this.grdCOAs.Size = new System.Drawing.Size(615, 547);
     this.grdCOAs.StyleInfo = componentResourceManager.GetString("grdCOAs.StyleInfo");
     this.grdCOAs.TabIndex = 171;
-    this.grdCOAs.VisualStyle = VisualStyle.Office2007Blue;
+    this.grdCOAs.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
     this.lblError.BackColor = System.Drawing.Color.Transparent;
     this.lblError.Font = new System.Drawing.Font("Verdana", 12f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte) 0);
     this.lblError.ForeColor = System.Drawing.Color.Red;

@@ -604,7 +604,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                               {
                                   // Only the first department with this exact name is removed. If
                                   // the name is not found, the list comes back unchanged.
-                                  return deptx.deptName == "工资账户";
+                                  return deptx.departmentName == "工资账户";
                               });
 
             if (itemIndex == -1)
@@ -647,10 +647,13 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbDebitDept()
         {
             cmbDebitDept.DataSource = debitDepts;
-            cmbDebitDept.Splits[0].DisplayColumns["idMainDepartments"].Visible = false;
-            cmbDebitDept.Splits[0].DisplayColumns["deptNumber"].AutoSize();//deptNumber
-            cmbDebitDept.Splits[0].DisplayColumns["deptName"].AutoSize(); //deptName
-            cmbDebitDept.ValueMember = "deptNumber";
+            cmbDebitDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDebitDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDebitDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbDebitDept.Splits[0].DisplayColumns["departmentID"].AutoSize();//deptNumber
+            cmbDebitDept.Splits[0].DisplayColumns["departmentName"].AutoSize(); //deptName
+            cmbDebitDept.ValueMember = "id";
+            cmbDebitDept.DisplayMember = "departmentID";
             cmbDebitDept.ColumnHeaders = false;
             cmbDebitDept.ExtendRightColumn = true;
             cmbDebitDept.DropDownWidth = 120;
@@ -663,10 +666,13 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbCreditDept()
         {
             cmbCreditDept.DataSource = creditDepts;
-            cmbCreditDept.Splits[0].DisplayColumns["idMainDepartments"].Visible = false;
-            cmbCreditDept.Splits[0].DisplayColumns["deptNumber"].AutoSize();//deptNumber
-            cmbCreditDept.Splits[0].DisplayColumns["deptName"].AutoSize(); //deptName
-            cmbCreditDept.ValueMember = "deptNumber";
+            cmbCreditDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCreditDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbCreditDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbCreditDept.Splits[0].DisplayColumns["departmentID"].AutoSize();//deptNumber
+            cmbCreditDept.Splits[0].DisplayColumns["departmentName"].AutoSize(); //deptName
+            cmbCreditDept.ValueMember = "id";
+            cmbCreditDept.DisplayMember = "departmentID";
             cmbCreditDept.ColumnHeaders = false;
             cmbCreditDept.ExtendRightColumn = true;
             cmbCreditDept.DropDownWidth = 120;
@@ -679,15 +685,16 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbDebitAcctNum()
         {
             cmbDebitAcctNum.DataSource = debitCOA;
-            cmbDebitAcctNum.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            cmbDebitAcctNum.Splits[0].DisplayColumns["entryDate"].Visible = false;
-            cmbDebitAcctNum.Splits[0].DisplayColumns["description"].Visible = false;
-            cmbDebitAcctNum.Splits[0].DisplayColumns["vendor"].Visible = false;
-            cmbDebitAcctNum.Splits[0].DisplayColumns["endingBalance"].Visible = false;
-            cmbDebitAcctNum.Splits[0].DisplayColumns["acctNumber"].AutoSize();//acctNumber
-            cmbDebitAcctNum.Splits[0].DisplayColumns["acctTitle"].AutoSize(); //acctTitle
-            cmbDebitAcctNum.ValueMember = "acctNumber";
-            cmbDebitAcctNum.DisplayMember = "acctNumber";
+            cmbDebitAcctNum.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDebitAcctNum.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbDebitAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbDebitAcctNum.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbDebitAcctNum.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbDebitAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbDebitAcctNum.Splits[0].DisplayColumns["accountNumber"].AutoSize();//acctNumber
+            cmbDebitAcctNum.Splits[0].DisplayColumns["accountName"].AutoSize(); //acctTitle
+            cmbDebitAcctNum.ValueMember = "id";
+            cmbDebitAcctNum.DisplayMember = "accountNumber";
             
             cmbDebitAcctNum.ColumnHeaders = false;
             cmbDebitAcctNum.ExtendRightColumn = true;

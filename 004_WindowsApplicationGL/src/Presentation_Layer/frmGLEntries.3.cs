@@ -15,21 +15,22 @@ namespace WindowsApplication_GL.Presentation_Layer
     public partial class frmGLEntries : C1RibbonForm
     {
         /// <summary>
-        /// Only the account name and display number stay visible. The selected value is idCaoNum,
-        /// which the filter reads back as a long.
+        /// Only the account name and display number stay visible. The selected value is the account
+        /// id, which the filter reads back as a long.
         /// </summary>
         private void initCmbCreditAcctNum()
         {
             cmbCreditAcctNum.DataSource = creditCOA;
-            cmbCreditAcctNum.Splits[0].DisplayColumns["fullDisplay"].Visible = false;
-            cmbCreditAcctNum.Splits[0].DisplayColumns["idCaoNum"].Visible = false;
-            cmbCreditAcctNum.Splits[0].DisplayColumns["idParentCaoNum"].Visible = false;
-            cmbCreditAcctNum.Splits[0].DisplayColumns["idVendor"].Visible = false;
-            cmbCreditAcctNum.Splits[0].DisplayColumns["entryDate"].Visible = false;
-            cmbCreditAcctNum.Splits[0].DisplayColumns["AccountName"].AutoSize();
-            cmbCreditAcctNum.Splits[0].DisplayColumns["DisplayAcctNum"].AutoSize();
-            cmbCreditAcctNum.ValueMember = "idCaoNum";
-            cmbCreditAcctNum.DisplayMember = "DisplayAcctNum";
+            cmbCreditAcctNum.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCreditAcctNum.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCreditAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCreditAcctNum.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCreditAcctNum.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCreditAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbCreditAcctNum.Splits[0].DisplayColumns["accountName"].AutoSize();
+            cmbCreditAcctNum.Splits[0].DisplayColumns["accountNumber"].AutoSize();
+            cmbCreditAcctNum.ValueMember = "id";
+            cmbCreditAcctNum.DisplayMember = "accountNumber";
             cmbCreditAcctNum.ColumnHeaders = false;
             cmbCreditAcctNum.ExtendRightColumn = true;
             // Width is measured after binding, since ListCount and item text come from the bound
@@ -49,37 +50,42 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 
 
-            vendors = vendors.OrderBy(o => o.vendorIDCode).ToList();
+            vendors = vendors.OrderBy(o => o.vendorID).ToList();
             cmbVendorIDCode.DataSource = vendors;
             cmbVendorIDCode.BackColor = Color.White;
-            cmbVendorIDCode.Splits[0].DisplayColumns["idGuid"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["addr1"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["addr2"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["zip"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["phoneNum"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["faxNum"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["taxIDNum"].Visible = false;
-            cmbVendorIDCode.Splits[0].DisplayColumns["vendorIDCode"].AutoSize();
+            cmbVendorIDCode.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbVendorIDCode.Splits[0].DisplayColumns["vendorID"].AutoSize();
             cmbVendorIDCode.Splits[0].DisplayColumns["vendorName"].AutoSize();
-            cmbVendorIDCode.ValueMember = "idGuid";
-            cmbVendorIDCode.DisplayMember = "vendorIDCode";
+            cmbVendorIDCode.ValueMember = "id";
+            cmbVendorIDCode.DisplayMember = "vendorID";
             cmbVendorIDCode.ColumnHeaders = false;
             cmbVendorIDCode.ExtendRightColumn = true;
             cmbVendorIDCode.DropDownWidth = GetDropDownWidthVendor(cmbVendorIDCode);
             cmbVendorIDCode.Text = string.Empty;
         }
         /// <summary>
-        /// No DisplayMember is set here, so the combo shows its default column.
+        /// The combo shows the journal ID and carries the journal id.
         /// </summary>
         private void initCmbJournalNum()
         {
             cmbJournalNum.DataSource = journals;
-            cmbJournalNum.Splits[0].DisplayColumns["idJournal"].Visible = false;
+            cmbJournalNum.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbJournalNum.Splits[0].DisplayColumns["journalID"].AutoSize();
             cmbJournalNum.Splits[0].DisplayColumns["journalName"].AutoSize();
-            cmbJournalNum.Splits[0].DisplayColumns["journalDesc"].AutoSize();
-            cmbJournalNum.ValueMember = "idJournal";
+            cmbJournalNum.ValueMember = "id";
+            cmbJournalNum.DisplayMember = "journalID";
             cmbJournalNum.ColumnHeaders = false;
             cmbJournalNum.ExtendRightColumn = true;
             cmbJournalNum.DropDownWidth = GetDropDownWidthJournal(cmbJournalNum);
@@ -109,8 +115,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             // An empty list leaves the 65-pixel minimum.
             for (int i = 0; i < cmb.ListCount; i++)
             {
-                var txtAcctNum = cmb.GetItemText(i, "DisplayAcctNum");
-                var description = cmb.GetItemText(i, "AccountName");
+                var txtAcctNum = cmb.GetItemText(i, "accountNumber");
+                var description = cmb.GetItemText(i, "accountName");
                 ItemWidth = TextRenderer.MeasureText(txtAcctNum + " : " + description, cmb.Font).Width;
                 if (ItemWidth > wDropWidth)
                     wDropWidth = ItemWidth;
@@ -130,7 +136,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             var ItemWidth = 0;
             for (int i = 0; i < cmb.ListCount; i++)
             {
-                var vendorIDCode = cmb.GetItemText(i, "vendorIDCode");
+                var vendorIDCode = cmb.GetItemText(i, "vendorID");
                 var vendorName = cmb.GetItemText(i, "vendorName");
                 ItemWidth = TextRenderer.MeasureText(vendorIDCode + " : " + vendorName, cmb.Font).Width;
                 if (ItemWidth > wDropWidth)
@@ -151,8 +157,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             var ItemWidth = 0;
             for (int i = 0; i < cmb.ListCount; i++)
             {
-                var journalName = cmb.GetItemText(i, "journalName");
-                var journalDesc = cmb.GetItemText(i, "journalDesc");
+                var journalName = cmb.GetItemText(i, "journalID");
+                var journalDesc = cmb.GetItemText(i, "journalName");
                 ItemWidth = TextRenderer.MeasureText(journalName + " : " + journalDesc, cmb.Font).Width;
                 if (ItemWidth > wDropWidth)
                     wDropWidth = ItemWidth;
@@ -276,7 +282,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // The typed text must equal an item's fullDisplay exactly (case-sensitive), not
                 // just the account number alone.
-                if (debitCOA.Find(x => x.fullDisplay == cmbDebitAcctNum.Text) == null)
+                if (debitCOA.Find(x => x.accountNumber.ToString() == cmbDebitAcctNum.Text) == null)
                 {
 
                     MessageBox.Show("Debit Account Number does not exist.", "Error input", MessageBoxButtons.OK, MessageBoxIcon.Error);
@@ -287,7 +293,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (cmbCreditAcctNum.Text != string.Empty)
             {
-                if (creditCOA.Find(x => x.fullDisplay == cmbCreditAcctNum.Text) == null)
+                if (creditCOA.Find(x => x.accountNumber.ToString() == cmbCreditAcctNum.Text) == null)
                 {
                     MessageBox.Show("Credit Account Number does not exist.", "Error input", MessageBoxButtons.OK, MessageBoxIcon.Error);
 
@@ -299,7 +305,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (cmbVendorIDCode.Text != string.Empty)
             {
-                if (vendors.Find(x => x.vendorIDCode == cmbVendorIDCode.Text) == null)
+                if (vendors.Find(x => x.vendorID == cmbVendorIDCode.Text) == null)
                 {
                     MessageBox.Show("Vendor ID Code does not exist.", "Error input", MessageBoxButtons.OK, MessageBoxIcon.Error);
 
@@ -311,7 +317,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (cmbDebitDept.Text != string.Empty)
             {
-                if (debitDepts.Find(x => x.fullDescDeptCode == cmbDebitDept.Text) == null)
+                if (debitDepts.Find(x => x.departmentID == cmbDebitDept.Text) == null)
                 {
                     MessageBox.Show("Department Code does not exist.", "Error input", MessageBoxButtons.OK, MessageBoxIcon.Error);
 
@@ -323,7 +329,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (cmbCreditDept.Text != string.Empty)
             {
-                if (creditDepts.Find(x => x.fullDescDeptCode == cmbCreditDept.Text) == null)
+                if (creditDepts.Find(x => x.departmentID == cmbCreditDept.Text) == null)
                 {
                     MessageBox.Show("Department Code does not exist.", "Error input", MessageBoxButtons.OK, MessageBoxIcon.Error);
 
@@ -335,7 +341,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (cmbJournalNum.Text != string.Empty)
             {
-                if (journals.Find(x => x.fullDisplay == cmbJournalNum.Text) == null)
+                if (journals.Find(x => x.journalID == cmbJournalNum.Text) == null)
                 {
                     MessageBox.Show("Journal Number does not exist.", "Error input", MessageBoxButtons.OK, MessageBoxIcon.Error);
 

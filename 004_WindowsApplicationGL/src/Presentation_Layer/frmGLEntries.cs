@@ -218,7 +218,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
         /// <summary>
         /// Fills vendorNameForSortingOnly on each entry in place and returns the same list. Entries
-        /// whose vendorID matches no loaded vendor use their vendorItemDesc, so they still sort by
+        /// whose idVendor matches no loaded vendor use their vendorItemDesc, so they still sort by
         /// the text the grid shows.
         /// </summary>
         public List<LedgerTable> SortLedgerEntriesBasedOnVendorNames(List<LedgerTable> sortLedgerEntries)
@@ -226,7 +226,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             MainVendorTable mainVendor = null;
             for (int index = 0; index < sortLedgerEntries.Count; index++)
             {
-                mainVendor = vendors.Find(delegate(MainVendorTable c) { return c.id == sortLedgerEntries[index].vendorID; });
+                mainVendor = vendors.Find(delegate(MainVendorTable c) { return c.id == sortLedgerEntries[index].idVendor; });
                 if (mainVendor == null)
                     sortLedgerEntries[index].vendorNameForSortingOnly = sortLedgerEntries[index].vendorItemDesc;
                 else
@@ -322,7 +322,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         ledgers = ledgers.OrderBy(item => item.vendorNameForSortingOnly).ToList();
                     }
                     else if (grdGLEntriesColSorted == 4)
-                        ledgers = ledgers.OrderBy(item => item.description).ToList();
+                        ledgers = ledgers.OrderBy(item => item.vendorItemDesc).ToList();
                 }
                 else
                 {
@@ -345,7 +345,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         ledgers = ledgers.OrderByDescending(item => item.vendorNameForSortingOnly).ToList();
                     }
                     else if (grdGLEntriesColSorted == 4)
-                        ledgers = ledgers.OrderByDescending(item => item.description).ToList();
+                        ledgers = ledgers.OrderByDescending(item => item.vendorItemDesc).ToList();
                 }
             }
             else
@@ -394,7 +394,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 grdGLEntries[i, "Amount"] = ledger.totalAmount;
                 // The vendor name comes from the vendor table when the ID matches. Otherwise the
                 // entry's own item description is shown, the same fallback the vendor sort uses.
-                mainVendor = vendors.Find(delegate(MainVendorTable c) { return c.id == ledger.vendorID; });
+                mainVendor = vendors.Find(delegate(MainVendorTable c) { return c.id == ledger.idVendor; });
                 if (mainVendor == null)
                 {
                     grdGLEntries[i, "Vendor"] = ledger.vendorItemDesc;

@@ -212,7 +212,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The cash account is the first account whose type contains the cash account type,
             // compared without case or surrounding spaces; if none matches, idAccount keeps its
             // default.
-            ChartOfAccountsTable coaTable = coasCash.Find(pr => pr.accountType.ToLower().Trim().Contains(ApplicationVariables.ACCOUNT_TYPE_CASH.ToLower().Trim()));
+            ChartOfAccountsTable coaTable = coasCash.Find(pr => pr.accountType.ToString() == ApplicationVariables.ACCOUNT_TYPE_CASH);
 
 
             if (coaTable != null)
@@ -345,7 +345,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 lgDetDebit = new LedgerDetailsTable();
                 lgDetCredit = new LedgerDetailsTable();
 
-                ChartOfAccountsTable coaTableCash = coasCash.Find(pr => pr.accountNumber.Trim().ToLower() == Utilities.ApplicationVariables.DEFAULT_CASH_ACCOUNT);
+                ChartOfAccountsTable coaTableCash = coasCash.Find(pr => pr.accountNumber.ToString() == Utilities.ApplicationVariables.DEFAULT_CASH_ACCOUNT);
                 if (coaTableCash != null)
                     lgDetDebit.idAccount = coaTableCash.id;
 

@@ -136,7 +136,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 			this.dateEditDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
 			this.dateEditDate.Calendar.Font = new System.Drawing.Font(StringTable.Get(159066), 8F);
 			this.dateEditDate.Calendar.VisualStyle = C1.Win.C1Input.VisualStyle.System;
-			this.dateEditDate.Calendar.VisualStyleBaseStyle = VisualStyle.Office2007Blue;
+			this.dateEditDate.Calendar.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
 			this.dateEditDate.DisplayFormat.EmptyAsNull = true;
 			this.dateEditDate.DisplayFormat.FormatType = C1.Win.C1Input.FormatTypeEnum.LongDateShortTime;
 			this.dateEditDate.DisplayFormat.Inherit = ((C1.Win.C1Input.FormatInfoInheritFlags)((((C1.Win.C1Input.FormatInfoInheritFlags.CustomFormat | C1.Win.C1Input.FormatInfoInheritFlags.NullText) 

@@ -361,7 +361,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         //**********************************//
         private List<MainDepartmentsTable> deptSpecialCase(List<MainDepartmentsTable> departments)
         {
-            var result = departments.FindIndex(dept => dept.Name == Constants.NULL_TYPE);
+            var result = departments.FindIndex(dept => dept.departmentName == Constants.NULL_TYPE);
             if (result != -1)
                 departments.RemoveAt(result);
             return departments;

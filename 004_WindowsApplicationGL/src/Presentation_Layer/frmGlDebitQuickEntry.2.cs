@@ -149,7 +149,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                                     // on id, so the typed value must equal the new vendor's
                                     // vendorID for the row to be filled; otherwise the row is left
                                     // as it was.
-                                    return (obj.vendorID == int.Parse(vendorId));
+                                    return (obj.vendorID == vendorId);
                                 }
                             );
                         if (mvt != null)

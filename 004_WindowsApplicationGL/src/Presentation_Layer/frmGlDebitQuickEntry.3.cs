@@ -21,7 +21,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // and moves on.
             if (deptId != string.Empty)
             {
-                WindowsApplication_GL.Business_Layer.MainDepartmentsTable mdt = depts.Find(delegate(WindowsApplication_GL.Business_Layer.MainDepartmentsTable x) { return x.id == deptId; });
+                WindowsApplication_GL.Business_Layer.MainDepartmentsTable mdt = depts.Find(delegate(WindowsApplication_GL.Business_Layer.MainDepartmentsTable x) { return x.departmentID == deptId; });
                 if (mdt != null)
                 {
                     grd[grd.Row, "departmentID"] = mdt.departmentID;

@@ -28,7 +28,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
                 return true;
             } else if ( cmbCashAccountNumber.Text != "") {
                 coa = coasCash.Find( delegate( ChartOfAccountsTable tablecoa ) {
-                    return tablecoa.number.Equals( cmbCashAccountNumber.Text );
+                    return tablecoa.accountNumber.Equals( cmbCashAccountNumber.Text );
                 } );
                 if ( coa == null ) {
                     MessageBox.Show( "Cash Account Number cannot be null. \n" +
@@ -168,7 +168,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
             // The cash account is looked up again by number. It was already checked in
             // isCmbCashAccountNumberInvalid before saving.
             ChartOfAccountsTable coa = coasCash.Find( delegate( ChartOfAccountsTable table ) {
-                return table.number.Equals( cmbCashAccountNumber.Text );
+                return table.accountNumber.Equals( cmbCashAccountNumber.Text );
             } );
             if ( coa != null )
                 detCredit.idAccount = coa.id;
@@ -278,7 +278,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
                 }
 
                 ChartOfAccountsTable coa = coasCash.Find( delegate( ChartOfAccountsTable table ) {
-                    return table.number.Equals( cmbCashAccountNumber.Text );
+                    return table.accountNumber.Equals( cmbCashAccountNumber.Text );
                 } );
                 if ( coa != null )
                     det1.idAccount = coa.id;

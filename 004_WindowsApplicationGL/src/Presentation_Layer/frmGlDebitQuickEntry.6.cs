@@ -111,7 +111,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // or cancels, the id box is cleared so an unmatched id never stays in it.
             MainVendorTable foundVendor = null;
             //try to find the vendor base on the slected vendor id
-            foundVendor = vendors.Find(v => v.customVenderID == cmbVendorId.Text);
+            foundVendor = vendors.Find(v => v.vendorID == cmbVendorId.Text);
             //found the vendor  display the vendor description to the description textbox
             if (foundVendor != null)
             {
@@ -143,7 +143,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         initCmbVendorId();
                         // The lookup can still come back empty if the added vendor was saved under
                         // a different id. In that case the description text is left unchanged.
-                        MainVendorTable NewVendor = vendors.Find(v => v.customVenderID == cmbVendorId.Text);
+                        MainVendorTable NewVendor = vendors.Find(v => v.vendorID == cmbVendorId.Text);
                         if (NewVendor != null)
                         {
                             cmbVendorDescription.Text = NewVendor.vendorName;

@@ -182,7 +182,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbCashAccountName()
         {
             //Combo for Cash Account Name
-            coasCash = coasCash.OrderBy(chartOfAccount => chartOfAccount.Description.ToString()).ToList<ChartOfAccountsTable>();
+            coasCash = coasCash.OrderBy(chartOfAccount => chartOfAccount.accountName.ToString()).ToList<ChartOfAccountsTable>();
             // The number combo was sized from the same rows, so the name combo's width is measured
             // again after this binding.
             cmbCashAccountName.DataSource = coasCash;
@@ -265,7 +265,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             //Combo Data is listed in alpha order
             vendors = glc.populateMainVendors();
-            vendors = vendors.OrderBy(vendor => vendor.Name).ToList<MainVendorTable>();
+            vendors = vendors.OrderBy(vendor => vendor.vendorName).ToList<MainVendorTable>();
 
             //It will be empty if there are no vendors
             if (vendors.Count == 0)
@@ -347,7 +347,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Must run after initCmbAccountNumber, because coas is only filled there; setCombos
             // keeps that order. A null Description sorts first.
-            coasAcctName = coas.OrderBy(chartOfAccount => chartOfAccount.Description).ToList<ChartOfAccountsTable>();
+            coasAcctName = coas.OrderBy(chartOfAccount => chartOfAccount.accountName).ToList<ChartOfAccountsTable>();
             cmbAccountName.DataSource = coasAcctName;
 
             cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Visible = false;
@@ -467,7 +467,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Removes only the first department numbered "None", so it is not offered as a choice
             // in the grid. The list passed in is changed in place and also returned.
-            int index = departments.FindIndex(n => n.DepartmentNumber == "None");
+            int index = departments.FindIndex(n => n.departmentID == "None");
 
             // FindIndex returns -1 when there is no such department, and then the list is left as
             // it is.

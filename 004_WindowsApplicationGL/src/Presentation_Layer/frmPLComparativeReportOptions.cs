@@ -424,13 +424,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.cmbDept.AddItemSeparator = ';';
             this.cmbDept.AutoCompletion = true;
             ((Control)this.cmbDept).AutoSize = false;
-            ((ComboBoxContainer)this.cmbDept).BorderStyle = BorderStyle.FixedSingle;
+            this.cmbDept.BorderStyle = BorderStyle.FixedSingle;
             this.cmbDept.Caption = "";
             this.cmbDept.CharacterCasing = CharacterCasing.Normal;
             this.cmbDept.ColumnHeaders = false;
-            ((ComboBoxContainer)this.cmbDept).ContentHeight = 16;
+            this.cmbDept.ContentHeight = 16;
             this.cmbDept.DeadAreaBackColor = Color.Empty;
-            ((ComboBoxContainer)this.cmbDept).DropdownPosition = DropdownPositionEnum.LeftDown;
+            this.cmbDept.DropdownPosition = DropdownPositionEnum.LeftDown;
             this.cmbDept.DropMode = DropModeEnum.Automatic;
             this.cmbDept.EditorBackColor = Color.White;
             this.cmbDept.EditorFont = new Font("Tahoma", 8f);
@@ -447,7 +447,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.cmbDept.RowSubDividerColor = Color.DarkGray;
             ((Control)this.cmbDept).Size = new Size(121, 20);
             ((Control)this.cmbDept).TabIndex = 134;
-            ((ComboBoxContainer)this.cmbDept).VisualStyle = C1.Win.C1List.VisualStyle.Office2007Blue;
+            this.cmbDept.VisualStyle = C1.Win.C1List.VisualStyle.Office2007Blue;
             ((Control)this.cmbDept).Enter += new EventHandler(this.colorBackground_Enter);
             ((Control)this.cmbDept).Leave += new EventHandler(this.colorBackground_Leave);
             ((Control)this.cmbDept).MouseClick += new MouseEventHandler(this.cmbDept_MouseClick);

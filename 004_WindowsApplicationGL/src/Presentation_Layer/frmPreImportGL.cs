@@ -322,7 +322,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.grdCOAs.Size = new Size(615, 547);
             this.grdCOAs.StyleInfo = resources.GetString("grdCOAs.StyleInfo");
             this.grdCOAs.TabIndex = 156;
-            this.grdCOAs.VisualStyle = VisualStyle.Office2007Blue;
+            this.grdCOAs.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
             // 
             // lblCOAs
             // 
@@ -416,7 +416,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.grdROA.Size = new Size(352, 262);
             this.grdROA.StyleInfo = resources.GetString("grdROA.StyleInfo");
             this.grdROA.TabIndex = 171;
-            this.grdROA.VisualStyle = VisualStyle.Office2007Blue;
+            this.grdROA.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
             // 
             // frmPreImportGL
             // 

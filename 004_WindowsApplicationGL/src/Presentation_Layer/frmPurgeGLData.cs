@@ -241,7 +241,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 			txtYear.TabStop = false;
 			txtYear.Tag = null;
 			txtYear.TextDetached = true;
-			txtYear.VisualStyleBaseStyle = VisualStyle.Office2007Blue;
+			txtYear.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
 			txtYear.Enter += colorBackground_Enter;
 			txtYear.KeyPress += txtYear_KeyPress;
 			txtYear.Leave += colorBackground_Leave;

@@ -193,7 +193,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // The ids assigned here are later matched against the literal group ids 1 to 6 in
                 // buildDataForBSReport. This pairs each subheader with one of the first six groups
                 // only if those groups carry those ids.
-                subHeaders[i].idGroup = GetGroupId(subHeaders[i].headerAccount);
+                subHeaders[i].id = GetGroupId(subHeaders[i].headerAccount);
             }
         }
 
@@ -1024,7 +1024,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 dataForGroup.Add(dataForBSReportBlanksRow2);
                 
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 1);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 1);
                                 
                 if (subHeadersFound.Count > 0)
                 {
@@ -1045,7 +1045,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 dataForGroup.Add(dataForBSReportBlanksRow2);
                 
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 2);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 2);
                 if (subHeadersFound.Count > 0)
                 {
                     dataForBSReportEntries = IncludeSubHeaderEntries(dataForBSReportEntries, subHeadersFound);
@@ -1066,7 +1066,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 dataForGroup.Add(dataForBSReportBlanksRow2);
                 
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 3);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 3);
                 if (subHeadersFound.Count > 0)
                 {
                     dataForBSReportEntries = IncludeSubHeaderEntries(dataForBSReportEntries, subHeadersFound);
@@ -1111,7 +1111,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 dataForGroup.Add(dataForBSReportBlanksRow2);
                 
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 4);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 4);
                 if (subHeadersFound.Count > 0)
                 {
                     dataForBSReportEntries = IncludeSubHeaderEntries(dataForBSReportEntries, subHeadersFound);
@@ -1131,7 +1131,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 dataForGroup.Add(dataForBSReportBlanksRow2);
                 
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 5);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 5);
                 if (subHeadersFound.Count > 0)
                 {
                     dataForBSReportEntries = IncludeSubHeaderEntries(dataForBSReportEntries, subHeadersFound);
@@ -1155,7 +1155,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 dataForGroup.Add(dataForBSReportBlanksRow2);  
                 
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 6);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 6);
                 if (subHeadersFound.Count > 0)
                 {
                     dataForBSReportEntries = IncludeSubHeaderEntries(dataForBSReportEntries, subHeadersFound);

@@ -897,7 +897,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (currentAssets.Count != 0)
             {
-                var subHeadersFound = subHeaders.FindAll(i => i.idGroup == 1);
+                var subHeadersFound = subHeaders.FindAll(i => i.id == 1);
                 if (subHeadersFound.Count > 0)
                 {
                     currentAssets = IncludeSubHeaderEntries(currentAssets, subHeadersFound);
@@ -931,7 +931,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (fixedAssets.Count != 0)
             {
-                var subHeadersFound = subHeaders.FindAll(i => i.idGroup == 2);
+                var subHeadersFound = subHeaders.FindAll(i => i.id == 2);
                 if (subHeadersFound.Count > 0)
                 {
                     fixedAssets = IncludeSubHeaderEntries(fixedAssets, subHeadersFound);
@@ -962,7 +962,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (otherAssets.Count != 0)
             {
-                var subHeadersFound = subHeaders.FindAll(i => i.idGroup == 3);
+                var subHeadersFound = subHeaders.FindAll(i => i.id == 3);
                 if (subHeadersFound.Count > 0)
                 {
                     otherAssets = IncludeSubHeaderEntries(otherAssets, subHeadersFound);
@@ -1016,7 +1016,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (currentLiabilities.Count != 0)
             {
-                var subHeadersFound = subHeaders.FindAll(i => i.idGroup == 4);
+                var subHeadersFound = subHeaders.FindAll(i => i.id == 4);
                 if (subHeadersFound.Count > 0)
                 {
                     currentLiabilities = IncludeSubHeaderEntries(currentLiabilities, subHeadersFound);
@@ -1048,7 +1048,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (longTermLiabilities.Count != 0)
             {
-                var subHeadersFound = subHeaders.FindAll(i => i.idGroup == 5);
+                var subHeadersFound = subHeaders.FindAll(i => i.id == 5);
                 if (subHeadersFound.Count > 0)
                 {
                     longTermLiabilities = IncludeSubHeaderEntries(longTermLiabilities, subHeadersFound);
@@ -1092,7 +1092,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     capitalOrEquity.Add(netProfitOrLoss);
                 }
 
-                var subHeadersFound = subHeaders.FindAll(i => i.idGroup == 6);
+                var subHeadersFound = subHeaders.FindAll(i => i.id == 6);
                 if (subHeadersFound.Count > 0)
                 {
                     capitalOrEquity = IncludeSubHeaderEntries(capitalOrEquity, subHeadersFound);
@@ -1117,7 +1117,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     capitalOrEquity.Add(netProfitOrLoss);
                 }
 
-                var subHeadersFound = subHeaders.FindAll(i => i.idGroup == 6);
+                var subHeadersFound = subHeaders.FindAll(i => i.id == 6);
                 if (subHeadersFound.Count > 0)
                 {
                     capitalOrEquity = IncludeSubHeaderEntries(capitalOrEquity, subHeadersFound);
@@ -1543,7 +1543,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int index = 0; index < subHeaders.Count; ++index)
             {
-                subHeaders[index].idGroup = GetGroupId(subHeaders[index].headerAccount);
+                subHeaders[index].id = GetGroupId(subHeaders[index].headerAccount);
             }
         }
 

@@ -942,7 +942,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (currentAssets.Count != 0)
             {
                 // Include all subHeaders into the current group, provided there exist some.
-                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.idGroup == 1);
+                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.id == 1);
                 if (list1.Count > 0)
                 {
                     currentAssets = IncludeSubHeaderEntries(currentAssets, list1);
@@ -978,7 +978,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (fixedAssets.Count != 0)
             {
                 // Include all subHeaders into the current group, provided there exist some.
-                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.idGroup == 2);
+                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.id == 2);
                 if (list1.Count > 0)
                 {
                     fixedAssets = IncludeSubHeaderEntries(fixedAssets, list1);
@@ -1004,7 +1004,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (otherAssets.Count != 0)
             {
                 // Include all subHeaders into the current group, provided there exist some.
-                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.idGroup == 3);
+                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.id == 3);
                 if (list1.Count > 0)
                 {
                     otherAssets = IncludeSubHeaderEntries(otherAssets, list1);
@@ -1054,7 +1054,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (currentLiabilities.Count != 0)
             {
                 // Include all subHeaders into the current group, provided there exist some.
-                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.idGroup == 4);
+                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.id == 4);
                 if (list1.Count > 0)
                 {
                     currentLiabilities = IncludeSubHeaderEntries(currentLiabilities, list1);
@@ -1082,7 +1082,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (longTermLiabilities.Count != 0)
             {
                 // Include all subHeaders into the current group, provided there exist some.
-                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.idGroup == 5);
+                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.id == 5);
                 if (list1.Count > 0)
                 {
                     longTermLiabilities = IncludeSubHeaderEntries(longTermLiabilities, list1);
@@ -1121,7 +1121,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
 
                 // Include all subHeaders into the current group, provided there exist some.
-                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.idGroup == 6);
+                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.id == 6);
                 if (list1.Count > 0)
                 {
                     capitalOrEquity = IncludeSubHeaderEntries(capitalOrEquity, list1);
@@ -1147,7 +1147,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
 
                 // Include all subHeaders into the current group, provided there exist some.
-                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.idGroup == 6);
+                List<GLGroupChartOfAccountsTable> list1 = subHeaders.FindAll(i => i.id == 6);
                 if (list1.Count > 0)
                 {
                     capitalOrEquity = IncludeSubHeaderEntries(capitalOrEquity, list1);
@@ -1492,7 +1492,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int i = 0; i < subHeaders.Count; i++)
             {
-                subHeaders[i].idGroup = GetGroupId(subHeaders[i].headerAccount);
+                subHeaders[i].id = GetGroupId(subHeaders[i].headerAccount);
             }
         }
 

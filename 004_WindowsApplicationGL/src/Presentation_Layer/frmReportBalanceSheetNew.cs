@@ -192,7 +192,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int i = 0; i < subHeaders.Count; ++i)
             {
-                subHeaders[i].idGroup = GetGroupId(subHeaders[i].headerAccount);
+                subHeaders[i].id = GetGroupId(subHeaders[i].headerAccount);
             }
         }
 
@@ -1021,7 +1021,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // idGroup holds the gcoas id of the enclosing group, so this picks sub headers
                 // that fall inside group 1; the match depends on gcoas ids running 1 to 6 for the
                 // first six groups.
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 1);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 1);
                 if (subHeadersFound.Count > 0)
                 {
 
@@ -1042,7 +1042,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (assetsGroup.Count > 0)
             {
                 sectionRows.Add(record2);
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 2);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 2);
                 if (subHeadersFound.Count > 0)
                 {
 
@@ -1061,7 +1061,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (assetsGroup.Count > 0)
             {
                 sectionRows.Add(record2);
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 3);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 3);
                 if (subHeadersFound.Count > 0)
                 {
 
@@ -1102,7 +1102,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (liabilitiesGroup.Count > 0)
             {
                 sectionRows.Add(record2);
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 4);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 4);
                 if (subHeadersFound.Count > 0)
                 {
 
@@ -1122,7 +1122,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (liabilitiesGroup.Count > 0)
             {
                 sectionRows.Add(record2);
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 5);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 5);
                 if (subHeadersFound.Count > 0)
                 {
 
@@ -1146,7 +1146,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 sectionRows.Add(record2);
 
-                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.idGroup == 6);
+                List<GLGroupChartOfAccountsTable> subHeadersFound = subHeaders.FindAll(i => i.id == 6);
                 if (subHeadersFound.Count > 0)
                 {
 

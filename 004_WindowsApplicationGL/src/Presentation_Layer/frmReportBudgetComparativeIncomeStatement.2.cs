@@ -40,16 +40,16 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 acctGroupEntries = budgetEntries.FindAll(delegate(BudgetTable entry)
                 {
-                    return entry.idChartOfAccounts == idCoa &&
-                        entry.idDepartment == options.idDept;
+                    return entry.idCoa == idCoa &&
+                        entry.idDept == options.idDept;
                 });
             }
             else
             {
                 acctGroupEntries = budgetEntries.FindAll(delegate(BudgetTable entry)
                 {
-                    return entry.idChartOfAccounts == idCoa &&
-                      (entry.idDepartment == 0 || entry.idDepartment == options.idDept);
+                    return entry.idCoa == idCoa &&
+                      (entry.idDept == 0 || entry.idDept == options.idDept);
                 });
             }
 
@@ -104,7 +104,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // account and year are counted more than once.
             List<BudgetTable> acctGroupEntries = budgetEntries.FindAll(delegate(BudgetTable entry)
             {
-                return entry.idChartOfAccounts == idCoa &&
+                return entry.idCoa == idCoa &&
                     entry.yearMonth.Year == year;
             });
 
@@ -178,7 +178,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     entry = budgetEntries.Find(delegate(BudgetTable b)
                     {
-                        return b.idChartOfAccounts == a.id &&
+                        return b.idCoa == a.id &&
                             b.yearMonth.Year == options.endDate.Value.Year;
                     });
                 }
@@ -186,7 +186,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     entry = budgetEntries.Find(delegate(BudgetTable b)
                     {
-                        return b.idChartOfAccounts == a.id &&
+                        return b.idCoa == a.id &&
                             b.yearMonth.Year == options.endDate.Value.Year;
                     });
                 }
@@ -471,12 +471,12 @@ namespace WindowsApplication_GL.Presentation_Layer
                             if (glSetUp.businessYearEnd.Equals(PublicVariables._ModTalritorVariable8.Return()))
                                 tempEntry = budgetEntries.Find(delegate(BudgetTable e)
                                 {
-                                    return e.idChartOfAccounts == acctGroup[i].id;
+                                    return e.idCoa == acctGroup[i].id;
                                 });
                             else
                                 tempEntry = budgetEntries.Find(delegate(BudgetTable e)
                                 {
-                                    return e.idChartOfAccounts == acctGroup[i].id;
+                                    return e.idCoa == acctGroup[i].id;
                                 });
 
                             if (tempEntry != null)

@@ -27,32 +27,32 @@ namespace WindowsApplication_GL.Presentation_Layer
 			internal bool IsGroup7(GLGroupChartOfAccountsTable i)
 			{
 				// Group ids 7 to 12 are compared as literal values from the group table.
-				return i.idGroup == 7;
+				return i.id == 7;
 			}
 
 			internal bool IsGroup8(GLGroupChartOfAccountsTable i)
 			{
-				return i.idGroup == 8;
+				return i.id == 8;
 			}
 
 			internal bool IsGroup9(GLGroupChartOfAccountsTable i)
 			{
-				return i.idGroup == 9;
+				return i.id == 9;
 			}
 
 			internal bool IsGroup10(GLGroupChartOfAccountsTable i)
 			{
-				return i.idGroup == 10;
+				return i.id == 10;
 			}
 
 			internal bool IsGroup11(GLGroupChartOfAccountsTable i)
 			{
-				return i.idGroup == 11;
+				return i.id == 11;
 			}
 
 			internal bool IsGroup12(GLGroupChartOfAccountsTable i)
 			{
-				return i.idGroup == 12;
+				return i.id == 12;
 			}
 		}
 

@@ -223,7 +223,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int i = 0; i < subHeaders.Count; i++)
             {
-                subHeaders[i].idGroup = GetGroupId(subHeaders[i].headerAccount);
+                subHeaders[i].id = GetGroupId(subHeaders[i].headerAccount);
             }
         }
 
@@ -251,7 +251,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         List<MainDepartmentsTable> deptSpecialCase(List<MainDepartmentsTable> departments)
         {
-            int deptIndex = departments.FindIndex(x => (x.deptNum == 1));
+            int deptIndex = departments.FindIndex(x => (x.id == 1));
             if (deptIndex != -1)
                 departments.RemoveAt(deptIndex);
 
@@ -317,9 +317,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                         options.idDept = dept.id;
                         // FindAll runs the lambda immediately, so each slice uses the idDept of
                         // the current pass.
-                        masterEntries = masterEntriesALL.FindAll(x => (x.idDept == options.idDept));
+                        masterEntries = masterEntriesALL.FindAll(x => (x.idDepartment == options.idDept));
                         budgetEntries = budgetEntriesALL.FindAll(x => (x.idDept == options.idDept));
-                        allAccountsData = allAccountsDataALL.FindAll(y => (y.id_dept == options.idDept));
+                        allAccountsData = allAccountsDataALL.FindAll(y => (y.idDept == options.idDept));
 
                         List<ReportBudgetComparativeTable> temp = buildDataForBudgetComparativeReport(options);
                         // Identify the last row of data for each department and add a new page break at the end of each one
@@ -481,7 +481,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (options.idDept != -1)
                 {
-                    allAccountsData = allAccountsData.FindAll(x => (x.id_dept == options.idDept));
+                    allAccountsData = allAccountsData.FindAll(x => (x.idDept == options.idDept));
                     budgetEntries = budgetEntries.FindAll(x => (x.idDept == options.idDept));
                 }
             }
@@ -580,19 +580,19 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (depts.Count == 0)
                 {
-                    tempEntry = masterEntries.Find(x => (x.idCoa == idCoa & x.noType == year));
+                    tempEntry = masterEntries.Find(x => (x.idChartOfAccounts == idCoa & x.noType == year));
                 }
                 else
                 {
-                    openingBalance = masterEntries.FindAll(x => (x.idCoa == idCoa & x.noType == year)).Sum(x => x.openingBalance);
+                    openingBalance = masterEntries.FindAll(x => (x.idChartOfAccounts == idCoa & x.noType == year)).Sum(x => x.openingBalance);
                 }
             }
             else
             {
                 if (idDept == -1)
-                    openingBalance = masterEntries.FindAll(x => (x.idCoa == idCoa & x.noType == year)).Sum(x => x.openingBalance);
+                    openingBalance = masterEntries.FindAll(x => (x.idChartOfAccounts == idCoa & x.noType == year)).Sum(x => x.openingBalance);
                 else
-                    tempEntry = masterEntries.Find(x => (x.idCoa == idCoa & x.noType == year & x.idDept == idDept));
+                    tempEntry = masterEntries.Find(x => (x.idChartOfAccounts == idCoa & x.noType == year & x.idDepartment == idDept));
             }
 
             if (tempEntry != null)
@@ -639,7 +639,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Both dates are inclusive. Because the dates are nullable, a null on either side
             // makes the comparison false and drops the row.
-            List<ReportBudgetComparativeTable> tempActual = allAccountsData.FindAll(x => (x.postingDate >= options.startDate & x.postingDate <= options.endDate));
+            List<ReportBudgetComparativeTable> tempActual = allAccountsData.FindAll(x => (x.entryDate >= options.startDate & x.entryDate <= options.endDate));
 
             return tempActual;
         }

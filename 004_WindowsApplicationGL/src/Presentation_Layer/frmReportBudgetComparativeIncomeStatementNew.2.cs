@@ -28,28 +28,28 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 entries = budgetEntries.FindAll(delegate (BudgetTable entry)
                 {
-                    return entry.idAccount == idCoa && entry.type == "-2" && entry.idMainDept == 0;
+                    return entry.idCoa == idCoa && entry.type == "-2" && entry.idDept == 0;
                 });
             }
             else if (options.idDept == -1)
             {
                 entries = budgetEntries.FindAll(delegate (BudgetTable entry)
                 {
-                    return entry.idAccount == idCoa && entry.type == "-2";
+                    return entry.idCoa == idCoa && entry.type == "-2";
                 });
             }
             else if (options.idDept == -2)
             {
                 entries = budgetEntries.FindAll(delegate (BudgetTable entry)
                 {
-                    return entry.idAccount == idCoa && entry.type == "-3" && entry.idMainDept == 0;
+                    return entry.idCoa == idCoa && entry.type == "-3" && entry.idDept == 0;
                 });
             }
             else
             {
                 entries = budgetEntries.FindAll(delegate (BudgetTable entry)
                 {
-                    return entry.idAccount == idCoa && entry.type == "-3" && entry.idMainDept == options.idDept;
+                    return entry.idCoa == idCoa && entry.type == "-3" && entry.idDept == options.idDept;
                 });
             }
             // With a calendar year ("0"), all positive monthly amounts of the matched rows are
@@ -107,7 +107,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal amount = 0.0m;
             List<BudgetTable> entries = budgetEntries.FindAll(delegate (BudgetTable entry)
             {
-                return entry.idAccount == idCoa && entry.yearlyAmount>0;
+                return entry.idCoa == idCoa && entry.yearlyAmount>0;
             });
             foreach (BudgetTable e in entries)
             {
@@ -130,25 +130,25 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (idDept == 0)
                 amount = masterEntries.FindAll(delegate (GLMasterTable entry)
         {
-            return entry.idCoa == idCoa && entry.year == year && entry.closingBalance >= 0;
-        }).Sum(f => f.closingBalance);
+            return entry.idChartOfAccounts == idCoa && entry.beginningYear == year && entry.openingBalance >= 0;
+        }).Sum(f => f.openingBalance);
             else if (idDept == -1)
             {
                 amount = masterEntries.FindAll(delegate (GLMasterTable entry)
         {
-            return entry.idCoa == idCoa && entry.year == year;
-        }).Sum(f => f.closingBalance);
+            return entry.idChartOfAccounts == idCoa && entry.beginningYear == year;
+        }).Sum(f => f.openingBalance);
             }
             else if (idDept == -2)
                 amount = masterEntries.FindAll(delegate (GLMasterTable entry)
         {
-            return entry.idCoa == idCoa && entry.year == year;
-        }).Sum(f => f.closingBalance);
+            return entry.idChartOfAccounts == idCoa && entry.beginningYear == year;
+        }).Sum(f => f.openingBalance);
             else
             {
                 gl = masterEntries.Find(delegate (GLMasterTable entry)
                 {
-                    return entry.idCoa == idCoa && entry.year == year && entry.idDept == idDept;
+                    return entry.idChartOfAccounts == idCoa && entry.beginningYear == year && entry.idDepartment == idDept;
                 });
                 if (gl != null)
                     amount = gl.openingBalance;
@@ -170,15 +170,15 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     gl = masterEntries.Find(delegate (GLMasterTable entry)
                     {
-                        return entry.idCoa == idCoa && entry.year == year;
+                        return entry.idChartOfAccounts == idCoa && entry.beginningYear == year;
                     });
                 }
                 else
                 {
                     amount = masterEntries.FindAll(delegate (GLMasterTable entry)
                     {
-                        return entry.idCoa == idCoa && entry.year == year && entry.closingBalance>=0;
-                    }).Sum(f => f.closingBalance);
+                        return entry.idChartOfAccounts == idCoa && entry.beginningYear == year && entry.openingBalance>=0;
+                    }).Sum(f => f.openingBalance);
                 }
             }
             else
@@ -186,12 +186,12 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if(idDept == -1)
                     amount = masterEntries.FindAll(delegate (GLMasterTable entry)
                     {
-                        return entry.idCoa == idCoa && entry.year == year && entry.closingBalance >= 0;
-                    }).Sum(f => f.closingBalance);
+                        return entry.idChartOfAccounts == idCoa && entry.beginningYear == year && entry.openingBalance >= 0;
+                    }).Sum(f => f.openingBalance);
                 else
                     gl = masterEntries.Find(delegate (GLMasterTable entry)
                     {
-                        return entry.idCoa == idCoa && entry.year == year;
+                        return entry.idChartOfAccounts == idCoa && entry.beginningYear == year;
                     });
             }
             if (gl!=null)
@@ -207,7 +207,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal amount = 0.0m;
             List<ChartOfAccountsTable> masterAccts = accounts.FindAll(delegate (ChartOfAccountsTable a)
             {
-                return a.groupNumber == coa.number;
+                return a.groupNumber == coa.accountNumber;
             });
             foreach (ChartOfAccountsTable mAccts in masterAccts)
             {
@@ -256,13 +256,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                     if (glSetUp.businessYearEnd.Equals("0"))
                         entry = budgetEntries.Find(delegate (BudgetTable b)
                         {
-                            return b.idAccount == coa.id && b.type == "-1" && b.year == options.startDate.Value.Year;
+                            return b.idCoa == coa.id && b.type == "-1" && b.year == options.startDate.Value.Year;
                         });
                     else
                     {
                         entry = budgetEntries.Find(delegate (BudgetTable b)
                         {
-                            return b.idAccount == coa.id && b.type == "-1" && b.year == (options.startDate.Value.Year + 1);
+                            return b.idCoa == coa.id && b.type == "-1" && b.year == (options.startDate.Value.Year + 1);
                         });
                     }
                     if (entry != null)
@@ -316,7 +316,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal amount = 0.0m;
             List<ChartOfAccountsTable> masterAccounts = accounts.FindAll(delegate (ChartOfAccountsTable a)
             {
-                return a.groupNumber == coa.number && a.type == "A";
+                return a.groupNumber == coa.accountNumber && a.accountType == "A";
             });
             foreach (ChartOfAccountsTable acct in masterAccounts)
             {
@@ -324,12 +324,12 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (glSetUp.businessYearEnd.Equals("0"))
                     entry = budgetEntries.Find(delegate (BudgetTable b)
                     {
-                        return b.idAccount == acct.id && b.type == "-1" && b.year == options.startDate.Value.Year;
+                        return b.idCoa == acct.id && b.type == "-1" && b.year == options.startDate.Value.Year;
                     });
                 else
                     entry = budgetEntries.Find(delegate (BudgetTable b)
                     {
-                        return b.idAccount == acct.id && b.type == "-1" && b.year == (options.startDate.Value.Year + 1);
+                        return b.idCoa == acct.id && b.type == "-1" && b.year == (options.startDate.Value.Year + 1);
                     });
 
 
@@ -349,7 +349,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<ChartOfAccountsTable> masterAccounts =
                 accounts.FindAll(delegate (ChartOfAccountsTable a)
                 {
-                    return a.groupNumber == coa.number && a.type == "A";
+                    return a.groupNumber == coa.accountNumber && a.accountType == "A";
                 });
 
             int month = int.Parse(glSetUp.businessYearEnd);
@@ -379,7 +379,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<ChartOfAccountsTable> masterAccounts =
                 accounts.FindAll(delegate (ChartOfAccountsTable a)
                 {
-                    return a.groupNumber == coa.number && a.type == "A";
+                    return a.groupNumber == coa.accountNumber && a.accountType == "A";
                 });
             if (glSetUp.yearlyBudgets)
             {
@@ -412,7 +412,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             
             List<ReportBudgetComparativeTable> entries = allAccountsData.FindAll(delegate(ReportBudgetComparativeTable b)
             {
-                return (b.transType > 0 || b.transType==-9) && b.date.Month == options.startDate.Value.Month && b.date.Year==options.startDate.Value.Year;
+                return (b.transType > 0 || b.transType==-9) && b.entryDate.Month == options.startDate.Value.Month && b.entryDate.Year==options.startDate.Value.Year;
             });
             return entries;
         }
@@ -425,7 +425,7 @@ namespace WindowsApplication_GL.Presentation_Layer
            
             List<ReportBudgetComparativeTable> entries = allAccountsData.FindAll(delegate(ReportBudgetComparativeTable b)
             {
-                return (b.transType > 0 || b.transType==-9) && b.date >= options.startDate.Value && b.date <= options.endDate.Value;
+                return (b.transType > 0 || b.transType==-9) && b.entryDate >= options.startDate.Value && b.entryDate <= options.endDate.Value;
             });
             return entries;
         }

@@ -127,13 +127,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                             // index, and they are evaluated right away by FindAll, so they read
                             // the current value.
                             if (glSetUp.businessYearEnd.Equals("0"))
-                                budgetEntry = budgetEntries.FindAll(item => item.idChartOfAccounts == acctGroup[index].id
-                                                                           && item.budgetYear == options.startDate.Value.Year
-                                                                           && item.budgetDept == options.idDept);
+                                budgetEntry = budgetEntries.FindAll(item => item.idCoa == acctGroup[index].id
+                                                                           && item.year == options.startDate.Value.Year
+                                                                           && item.idDept == options.idDept);
                             else
-                                budgetEntry = budgetEntries.FindAll(item => item.idChartOfAccounts == acctGroup[index].id
-                                                                          && item.budgetYear == ytdOptions.startDate.Value.Year
-                                                                          && item.budgetDept == options.idDept);
+                                budgetEntry = budgetEntries.FindAll(item => item.idCoa == acctGroup[index].id
+                                                                          && item.year == ytdOptions.startDate.Value.Year
+                                                                          && item.idDept == options.idDept);
                             // Sums all twelve monthly buckets, so the figure is the full-year
                             // budget whatever the end month is. If no budget row matches, Sum
                             // returns 0.
@@ -254,8 +254,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                         DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
 
                         List<ReportBudgetComparativeTable> begInventoryData = allInventoryAccountsData.FindAll(item => item.idChartOfAccounts == begInventory.idChartOfAccounts
-                                                                                                                && item.transactionDate >= begInventoryStartDate
-                                                                                                                && item.transactionDate <= begInventoryEndDate);
+                                                                                                                && item.entryDate >= begInventoryStartDate
+                                                                                                                && item.entryDate <= begInventoryEndDate);
 
                         begInvAmt = begInventoryData.Sum(item => item.glBalance) + masterBalance;
                     }
@@ -266,8 +266,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
 
                     List<ReportBudgetComparativeTable> begInventoryData = allInventoryAccountsData.FindAll(item => item.idChartOfAccounts == begInventory.idChartOfAccounts
-                                                                                                                && item.transactionDate >= begInventoryStartDate
-                                                                                                                && item.transactionDate <= begInventoryEndDate);
+                                                                                                                && item.entryDate >= begInventoryStartDate
+                                                                                                                && item.entryDate <= begInventoryEndDate);
 
                     begInvAmt = begInventoryData.Sum(item => item.glBalance) + masterBalance;
                 }
@@ -292,8 +292,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                         DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
 
                         List<ReportBudgetComparativeTable> begInventoryData = allInventoryAccountsData.FindAll(item => item.idChartOfAccounts == begInventory.idChartOfAccounts
-                                                                                                                && item.transactionDate >= begInventoryStartDate
-                                                                                                                && item.transactionDate <= begInventoryEndDate);
+                                                                                                                && item.entryDate >= begInventoryStartDate
+                                                                                                                && item.entryDate <= begInventoryEndDate);
                         begInvAmt = begInventoryData.Sum(item => item.glBalance) + masterBalance;
                     }
                 }
@@ -303,8 +303,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
 
                     List<ReportBudgetComparativeTable> begInventoryData = allInventoryAccountsData.FindAll(item => item.idChartOfAccounts == begInventory.idChartOfAccounts
-                                                                                                            && item.transactionDate >= begInventoryStartDate
-                                                                                                            && item.transactionDate <= begInventoryEndDate);
+                                                                                                            && item.entryDate >= begInventoryStartDate
+                                                                                                            && item.entryDate <= begInventoryEndDate);
 
                     begInvAmt = begInventoryData.Sum(item => item.glBalance) + masterBalance;
                 }
@@ -319,8 +319,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // period, then subtracts beginning inventory to get the ending figure. For
                 // example, 12,000 in the range minus 3,000 beginning gives 9,000.
                 List<ReportBudgetComparativeTable> endInventoryData = allAccountsData.FindAll(item => item.accountNumber >= 5000
-                                                                                                      && item.transactionDate >= endInventoryStartDate
-                                                                                                      && item.transactionDate <= options.endDate);
+                                                                                                      && item.entryDate >= endInventoryStartDate
+                                                                                                      && item.entryDate <= options.endDate);
 
                 endInvAmt = endInventoryData.Sum(item => item.glBalance) - begInventory.actualAmount;
             }
@@ -328,8 +328,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 DateTime endInventoryStartDate = options.startDate.Value;
                 List<ReportBudgetComparativeTable> endInventoryData = allAccountsData.FindAll(item => item.accountNumber >= 5000
-                                                                                                      && item.transactionDate >= endInventoryStartDate
-                                                                                                      && item.transactionDate <= options.endDate);
+                                                                                                      && item.entryDate >= endInventoryStartDate
+                                                                                                      && item.entryDate <= options.endDate);
 
                 endInvAmt = endInventoryData.Sum(item => item.glBalance) - begInventory.actualAmount;
             }
@@ -357,8 +357,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime inventoryEndDate = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month - 1,
                                                                              DateTime.DaysInMonth(options.startDate.Value.Year, options.startDate.Value.Month - 1));
                     List<ReportBudgetComparativeTable> invEntries = allInventoryAccountsData.FindAll(item => item.idChartOfAccounts == inventoryInfo.id
-                                                                                            && item.transactionDate >= inventoryStartDate
-                                                                                            && item.transactionDate <= inventoryEndDate);
+                                                                                            && item.entryDate >= inventoryStartDate
+                                                                                            && item.entryDate <= inventoryEndDate);
                     invBalance = openingBalance + invEntries.Sum(item => item.glBalance);
                 }
                 
@@ -366,8 +366,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             else if (inventoryType == 1)       // Ending Inventory
             {
                 List<ReportBudgetComparativeTable> invEntries = allAccountsData.FindAll(item => item.accountNumber == 5000
-                                                                                                 && item.transactionDate >= inventoryStartDate
-                                                                                                 && item.transactionDate <= options.endDate);
+                                                                                                 && item.entryDate >= inventoryStartDate
+                                                                                                 && item.entryDate <= options.endDate);
                 // Both the period postings to account 5000 and the opening balance are negated.
                 // For example, postings of -4,000 with an opening balance of -1,000 give 5,000.
                 invBalance = invEntries.Sum(item => item.glBalance) * (-1) + (openingBalance * -1);

@@ -296,7 +296,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    foundDept = depts.Find(d => d.idDept.Equals(options.idDept));
+                    foundDept = depts.Find(d => d.id.Equals(options.idDept));
                     if (foundDept != null) deptNameAndNumber =
                         foundDept.departmentName + Constants.SPACE +
                             Constants.INSIDE_SQBRACKETS_START_STR + foundDept.departmentID + Constants.INSIDE_SQBRACKETS_END_STR;

@@ -102,7 +102,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int i = 0; i < subHeaders.Count; i++)
             {
-                subHeaders[i].idGroup = GetGroupId(subHeaders[i].headerAccount);
+                subHeaders[i].id = GetGroupId(subHeaders[i].headerAccount);
             }
         }
 
@@ -133,7 +133,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private List<MainDepartmentsTable> deptSpecialCase(List<MainDepartmentsTable> departments)
         {
-            int index = departments.FindIndex(d => d.description == "ALLOCATION DEPARTMENT");
+            int index = departments.FindIndex(d => d.departmentName == "ALLOCATION DEPARTMENT");
 
             if (index != -1)
                 departments.RemoveAt(index);
@@ -233,14 +233,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                         masterEntries = masterEntriesALL.FindAll(
                             m => m.idDepartment == department.id);
                         budgetEntries = budgetEntriesALL.FindAll(
-                            b => b.idDepartment == department.id);
+                            b => b.idDept == department.id);
                         allAccountsData = allAccountsDataALL.FindAll(
-                            d => d.idDepartment == department.id);
+                            d => d.idDept == department.id);
                         // The inventory lists stay null unless inventory accounts were loaded, so
                         // they are filtered only when present.
                         if (allInventoryAccountsDataALL != null)
                             allInventoryAccountsData = allInventoryAccountsDataALL.FindAll(
-                                d => d.idDepartment == department.id);
+                                d => d.idDept == department.id);
                         List<ReportBudgetComparativeTable> temp = buildDataForBudgetComparativeReport(options);
                         temp[temp.Count - 1].pageOptions = "2";
                         test.AddRange(temp);
@@ -379,7 +379,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 allAccountsDataALL = glc.populateComparativeBudgetReport(acctOptions);
                 // Rows with no department are left out of the all-departments data.
-                allAccountsDataALL.RemoveAll(d => d.idDepartment == 0);
+                allAccountsDataALL.RemoveAll(d => d.idDept == 0);
             }
             else
             {
@@ -410,11 +410,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else if (acctOptions.idDept == -1)
             {
-                allAccountsData = allAccountsData.FindAll(all => all.idDepartment == 0);
+                allAccountsData = allAccountsData.FindAll(all => all.idDept == 0);
                 masterEntries = masterEntries.FindAll(all => all.idDepartment == 0);
-                budgetEntries = budgetEntries.FindAll(all => all.idDepartment == 0);
+                budgetEntries = budgetEntries.FindAll(all => all.idDept == 0);
                 if (allInventoryAccountsData != null)
-                    allInventoryAccountsData = allInventoryAccountsData.FindAll(all => all.idDepartment == 0);
+                    allInventoryAccountsData = allInventoryAccountsData.FindAll(all => all.idDept == 0);
             }
             else if (acctOptions.idDept == -2)
             {
@@ -423,19 +423,19 @@ namespace WindowsApplication_GL.Presentation_Layer
                 masterEntriesALL = masterEntries;
                 masterEntriesALL.RemoveAll(all => all.idDepartment == 0);
                 if (allInventoryAccountsDataALL != null)
-                    allInventoryAccountsDataALL.RemoveAll(all => all.idDepartment == 0);
+                    allInventoryAccountsDataALL.RemoveAll(all => all.idDept == 0);
             }
             else
             {
                 allAccountsData = allAccountsData.FindAll(
-                    all => all.idDepartment == acctOptions.idDept || all.idDepartment == 0);
+                    all => all.idDept == acctOptions.idDept || all.idDept == 0);
                 masterEntries = masterEntries.FindAll(
                     all => all.idDepartment == acctOptions.idDept || all.idDepartment == 0);
                 budgetEntries = budgetEntries.FindAll(
-                    all => all.idDepartment == acctOptions.idDept || all.idDepartment == 0);
+                    all => all.idDept == acctOptions.idDept || all.idDept == 0);
                 if (allInventoryAccountsData != null)
                     allInventoryAccountsData = allInventoryAccountsData.FindAll(
-                        all => all.idDepartment == acctOptions.idDept || all.idDepartment == 0);
+                        all => all.idDept == acctOptions.idDept || all.idDept == 0);
             }
         }
 

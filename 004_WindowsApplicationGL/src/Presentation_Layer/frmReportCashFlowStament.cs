@@ -67,6 +67,20 @@ namespace WindowsApplication_GL.Presentation_Layer
             printTheReport(options);
         }
 
+        /// <summary>
+        /// The rows of the Cash Flow Statement as of options.endDate, without showing them; the
+        /// comparative report builds one statement for each of its years.
+        /// </summary>
+        internal static List<ReportCashFlowStamentTable> BuildStatement(ReportOptions options, GLCustomReportInfo reportInfo)
+        {
+            using (frmReportCashFlowStament statement = new frmReportCashFlowStament())
+            {
+                statement.customerReportInfo = reportInfo;
+                statement.initData(options);
+                return statement.buildDataForCashFlowStatementReport(options);
+            }
+        }
+
         private void printTheReport(ReportOptions options)
         {
             string reportName = string.Empty;

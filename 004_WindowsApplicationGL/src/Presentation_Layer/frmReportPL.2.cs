@@ -69,7 +69,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLReport(options);
 
@@ -125,7 +125,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLReport(options);
 
@@ -171,7 +171,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLReport(options);
 
@@ -215,7 +215,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLReport(options);
 
@@ -259,7 +259,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLSupportingScheduleReport(options);
 
@@ -300,7 +300,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLSupportingScheduleReport(options);
 
@@ -343,7 +343,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLSupportingScheduleReport(options);
 
@@ -386,7 +386,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //select only the account entries for the this dept
                         acctEntriesFromTo = acctEntriesFromToALL.FindAll(r => r.idDept == options.idDept);
                         acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(r => r.idDept == options.idDept);
-                        masterEntries = masterEntriesALL.FindAll(r => r.idAdminDept == options.idDept);
+                        masterEntries = masterEntriesALL.FindAll(r => r.idDepartment == options.idDept);
 
                         List<ReportPLTable> deptPLData = buildDataForPLSupportingScheduleReport(options);
 

@@ -40,11 +40,11 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     // Every Sub-Header entry needs a matching ID in subHeaders. Without one, Find
                     // returns null and the next line throws.
-                    var rangeSubHeaderAccount = subHeaders.Find(x => (double)x.ID == (double)accountEntries[index].accountNumber);
+                    var rangeSubHeaderAccount = subHeaders.Find(x => (double)x.id == (double)accountEntries[index].accountNumber);
                     // The range is [ID + 100000, ID + RANGE_END - 100000). For example, ID 200000
                     // with RANGE_END 350000 takes account numbers 300000 up to, but not including,
                     // 450000.
-                    plTableList1 = accountEntries.FindAll(x => (double)x.accountNumber < (double)rangeSubHeaderAccount.ID + ((double)rangeSubHeaderAccount.RANGE_END - 100000.0) && (double)x.accountNumber >= (double)rangeSubHeaderAccount.ID + 100000.0);
+                    plTableList1 = accountEntries.FindAll(x => (double)x.accountNumber < (double)rangeSubHeaderAccount.id + ((double)rangeSubHeaderAccount.RANGE_END - 100000.0) && (double)x.accountNumber >= (double)rangeSubHeaderAccount.id + 100000.0);
                     reportPlTable1 = new ReportPLTable();
                     reportPlTable1.accountName = "   " + rangeSubHeaderAccount.headerName;
                     list.Add(reportPlTable1);
@@ -413,7 +413,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             ReportPLTable reportPlTable1 = (ReportPLTable)null;
             // The account order here sets the printed order, and setNextIndex relies on it
             // ascending by accountNumber.
-            List<ChartOfAccountsTable> accounts = coas.FindAll(x => x.accountType == (byte)sign && x.accountID == (byte)0);
+            List<ChartOfAccountsTable> accounts = coas.FindAll(x => x.accountType == (byte)sign && x.id == (byte)0);
             for (int index = 0; index < ((IEnumerable<ChartOfAccountsTable>)accounts).Count<ChartOfAccountsTable>(); ++index)
             {
                 reportPlTable1 = new ReportPLTable();

@@ -13,7 +13,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private decimal getOpeningBalancesFromMaster(long idCoa)
         {
             decimal acctEntriesOpeningBAL = 0;
-            acctEntriesOpeningBAL = masterEntries.FindAll(i => i.idCoa == idCoa).Sum(i => i.openingBalance) ;
+            acctEntriesOpeningBAL = masterEntries.FindAll(i => i.idChartOfAccounts == idCoa).Sum(i => i.openingBalance) ;
             return acctEntriesOpeningBAL;
         }
 
@@ -63,14 +63,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else if (accountOptions.idDept == -1)
             {
-                acctEntriesFromTo = acctEntriesFromTo.FindAll(i => i.idDepartment > 1);
-                acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(i => i.idDepartment > 1);
+                acctEntriesFromTo = acctEntriesFromTo.FindAll(i => i.idDept > 1);
+                acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(i => i.idDept > 1);
                 masterEntries = masterEntries.FindAll(i => i.idDepartment > 1);
             }
             else
             {
-                acctEntriesFromTo = acctEntriesFromTo.FindAll(i => i.idDepartment == accountOptions.idDept);
-                acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(i => i.idDepartment == accountOptions.idDept);
+                acctEntriesFromTo = acctEntriesFromTo.FindAll(i => i.idDept == accountOptions.idDept);
+                acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(i => i.idDept == accountOptions.idDept);
                 masterEntries = masterEntries.FindAll(i => i.idDepartment == accountOptions.idDept);
             }
             if (glSetUp.printInventoryPL)
@@ -131,8 +131,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                acctEntriesFromTo = acctEntriesFromTo.FindAll(i => i.idDepartment == accountOptions.idDept);
-                acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(i => i.idDepartment == accountOptions.idDept);
+                acctEntriesFromTo = acctEntriesFromTo.FindAll(i => i.idDept == accountOptions.idDept);
+                acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(i => i.idDept == accountOptions.idDept);
                 masterEntries = masterEntries.FindAll(i => i.idDepartment == accountOptions.idDept);
             }
             if (glSetUp.printInventoryPL)

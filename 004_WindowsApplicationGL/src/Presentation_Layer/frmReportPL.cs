@@ -146,7 +146,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		{
 			for ( int i = 0 ; i < subHeaders.Count ; i++ )
 			{
-				subHeaders[ i ].idGroup = GetGroupId( subHeaders[ i ].headerAccount );
+				subHeaders[ i ].id = GetGroupId( subHeaders[ i ].headerAccount );
 			}
 		}
 
@@ -174,7 +174,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		/// </summary>
 		private List< Business_Layer.MainDepartmentsTable > deptSpecialCase( List< Business_Layer.MainDepartmentsTable > departments )
 		{
-			int find = departments.FindIndex( x => ( x.deptNum.Equals( Business_Layer.VeltaTec.convertDepartment( Business_Layer.VeltaTec.mergeDeptNum ) ) ) );
+			int find = departments.FindIndex( x => ( x.departmentID.Equals( Business_Layer.VeltaTec.convertDepartment( Business_Layer.VeltaTec.mergeDeptNum ) ) ) );
 			if ( find != -1 )
 				departments.RemoveAt( find );
 			return departments;

@@ -177,14 +177,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // For example, a start in April 2024 sums Jan 1 to Mar 31 2024. The start
                     // month is at least 2 here, so Month - 1 stays valid.
                     DateTime inventoryEndDate = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month - 1, DateTime.DaysInMonth(options.startDate.Value.Year, options.startDate.Value.Month - 1));
-                    List<ReportPLComparativeTable> findInventory = allInventoryAccountsData.FindAll(x => x.date >= inventoryStartDate && x.date <= inventoryEndDate);
+                    List<ReportPLComparativeTable> findInventory = allInventoryAccountsData.FindAll(x => x.entryDate >= inventoryStartDate && x.entryDate <= inventoryEndDate);
 
                     inventory = openingBalance + findInventory.Sum(x => x.amount);
                 }
             }
             else if (inventoryType == 1) //Current
             {
-                List<ReportPLComparativeTable> findInventory = allAccountsData.FindAll(x => x.date >= inventoryStartDate && x.date <= options.endDate.Value && x.accountNumber == inventoryInfo.accountNumber);
+                List<ReportPLComparativeTable> findInventory = allAccountsData.FindAll(x => x.entryDate >= inventoryStartDate && x.entryDate <= options.endDate.Value && x.accountNumber == inventoryInfo.accountNumber);
                 // The posting total for the inventory account is taken net of the opening balance.
                 // For example, postings of 5,000 with an opening of 3,000 give 2,000.
                 inventory = findInventory.Sum(x => x.amount) + (-1 * openingBalance);
@@ -214,14 +214,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                 else
                 {
                     DateTime inventoryEndDate = new DateTime(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1, DateTime.DaysInMonth(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1));
-                    List<ReportPLComparativeTable> findInventory = allInventoryAccountsData.FindAll(x => x.date >= inventoryStartDate && x.date <= inventoryEndDate);
+                    List<ReportPLComparativeTable> findInventory = allInventoryAccountsData.FindAll(x => x.entryDate >= inventoryStartDate && x.entryDate <= inventoryEndDate);
 
                     inventory = openingBalance + findInventory.Sum(x => x.amount);
                 }
             }
             else if (inventoryType == 1) //Current
             {
-                List<ReportPLComparativeTable> findInventory = allAccountsData.FindAll(x => x.date >= inventoryStartDate && x.date <= changeDate.endDate.Value && x.accountNumber == inventoryInfo.accountNumber);
+                List<ReportPLComparativeTable> findInventory = allAccountsData.FindAll(x => x.entryDate >= inventoryStartDate && x.entryDate <= changeDate.endDate.Value && x.accountNumber == inventoryInfo.accountNumber);
                 inventory = findInventory.Sum(x => x.amount) + (-1 * openingBalance);
             }
 
@@ -251,14 +251,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                 else
                 {
                     DateTime inventoryEndDate = new DateTime(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1, DateTime.DaysInMonth(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1));
-                    List<ReportPLComparativeTable> findInventory = allInventoryAccountsData.FindAll(x => x.date >= inventoryStartDate && x.date <= inventoryEndDate);
+                    List<ReportPLComparativeTable> findInventory = allInventoryAccountsData.FindAll(x => x.entryDate >= inventoryStartDate && x.entryDate <= inventoryEndDate);
 
                     inventory = openingBalance + findInventory.Sum(x => x.amount);
                 }
             }
             else if (inventoryType == 1) //Current
             {
-                List<ReportPLComparativeTable> findInventory = allAccountsData.FindAll(x => x.date >= inventoryStartDate && x.date <= changeDate.endDate.Value && x.accountNumber == inventoryInfo.accountNumber);
+                List<ReportPLComparativeTable> findInventory = allAccountsData.FindAll(x => x.entryDate >= inventoryStartDate && x.entryDate <= changeDate.endDate.Value && x.accountNumber == inventoryInfo.accountNumber);
                 inventory = findInventory.Sum(x => x.amount) + (-1 * openingBalance);
             }
 
@@ -504,7 +504,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // any other value keeps that department. Account and date bounds are inclusive at both
             // ends.
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(x => x.accountNumber >= options.startAccountNumber && x.accountNumber <= options.endAccountNumber &&
-                x.date >= options.startDate && x.date <= options.endDate &&
+                x.entryDate >= options.startDate && x.entryDate <= options.endDate &&
                 (options.idDept == 0 ? true : x.idDept == (options.idDept == -1 ? 0 : options.idDept)));
 
             return entries;
@@ -519,7 +519,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             changeDate.endDate = options.endDate.Value.AddYears(-1);
 
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(x => x.accountNumber >= options.startAccountNumber && x.accountNumber <= options.endAccountNumber &&
-                x.date >= changeDate.startDate && x.date <= changeDate.endDate &&
+                x.entryDate >= changeDate.startDate && x.entryDate <= changeDate.endDate &&
                 (options.idDept == 0 ? true : x.idDept == (options.idDept == -1 ? 0 : options.idDept)));
             return entries;
         }

@@ -18,7 +18,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Both bounds are inclusive, so entries posted on the YTD start date and on the end
             // date are counted.
-            var ytdEntries = allAccountsData.FindAll(entry => entry.postingDate >= options.YtdStartDate && entry.postingDate <= options.endDate.Value);
+            var ytdEntries = allAccountsData.FindAll(entry => entry.entryDate >= options.YtdStartDate && entry.entryDate <= options.endDate.Value);
             return ytdEntries;
         }
 
@@ -26,7 +26,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         [MethodImpl(MethodImplOptions.NoInlining)]
 		private List<ReportPLComparativeTable> setPriorYtdEntries(ReportOptions options)
         {
-            var ytdEntries = allAccountsData.FindAll(entry => entry.postingDate >=options.priorYtdStartDate.Value && entry.postingDate <= options.priorYtdEndDate.Value);
+            var ytdEntries = allAccountsData.FindAll(entry => entry.entryDate >=options.priorYtdStartDate.Value && entry.entryDate <= options.priorYtdEndDate.Value);
             return ytdEntries;
         }
 
@@ -52,7 +52,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 			changeDate.startDate = new DateTime(options.startDate.Value.Year - 1, 1, 1);
 			changeDate.endDate = options.endDate.Value.AddYears(-1);
 
-			var twoYearsPriorYtdEntries = allAccountsData.FindAll(entry => entry.postingDate >= changeDate.startDate.Value && entry.postingDate <= changeDate.endDate.Value);
+			var twoYearsPriorYtdEntries = allAccountsData.FindAll(entry => entry.entryDate >= changeDate.startDate.Value && entry.entryDate <= changeDate.endDate.Value);
 			return twoYearsPriorYtdEntries;
 		}
 
@@ -149,11 +149,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
 				if (depts.Count == 0)
 				{
-					glMaster = masterEntries.Find(entry => entry.idCoa == idCoa && entry.year == year);
+					glMaster = masterEntries.Find(entry => entry.idChartOfAccounts == idCoa && entry.beginningYear == year);
 				}
 				else
 				{
-					totalOpeningBalance = masterEntries.FindAll(entry => entry.idCoa == idCoa && entry.year == year).Sum(entry => entry.openingBalance);
+					totalOpeningBalance = masterEntries.FindAll(entry => entry.idChartOfAccounts == idCoa && entry.beginningYear == year).Sum(entry => entry.openingBalance);
 				}
 
             }
@@ -161,11 +161,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
 				if (idDept == -1)
 				{
-					totalOpeningBalance = masterEntries.FindAll(entry => entry.idCoa == idCoa && entry.year == year).Sum(entry => entry.openingBalance);
+					totalOpeningBalance = masterEntries.FindAll(entry => entry.idChartOfAccounts == idCoa && entry.beginningYear == year).Sum(entry => entry.openingBalance);
 				}
 				else
 				{
-					glMaster = masterEntries.Find(entry => entry.idCoa == idCoa && entry.year == year && entry.idDept == idDept);
+					glMaster = masterEntries.Find(entry => entry.idChartOfAccounts == idCoa && entry.beginningYear == year && entry.idDepartment == idDept);
 				}
 			}
 

@@ -240,7 +240,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             MainDepartmentsTable department = null;
             // Zero means no department filter, so no department line is printed.
             if (options.idDept != 0)
-                department = depts.Find(p => p.idDepartmentCode.Equals(options.idDept));
+                department = depts.Find(p => p.departmentID.Equals(options.idDept));
             string deptStr = string.Empty;
             if (department != null)
                 deptStr = department.departmentName + " - Department#: " + department.departmentID + " Only";

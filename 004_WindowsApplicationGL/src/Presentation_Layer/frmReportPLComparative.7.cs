@@ -428,38 +428,38 @@ namespace WindowsApplication_GL.Presentation_Layer
             /// exactly one group from 7 to 12, and no member here covers a range.
             /// </summary>
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            internal bool IsGroup7(GLGroupChartOfAccountsTable i) => i.idGroup == 7L;
+            internal bool IsGroup7(GLGroupChartOfAccountsTable i) => i.id == 7L;
 
             /// <summary>
             /// Exact match on group 8 only.
             /// </summary>
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            internal bool IsGroup8(GLGroupChartOfAccountsTable i) => i.idGroup == 8L;
+            internal bool IsGroup8(GLGroupChartOfAccountsTable i) => i.id == 8L;
 
             /// <summary>
             /// Exact match on group 9 only.
             /// </summary>
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            internal bool IsGroup9(GLGroupChartOfAccountsTable i) => i.idGroup == 9L;
+            internal bool IsGroup9(GLGroupChartOfAccountsTable i) => i.id == 9L;
 
             /// <summary>
             /// Exact match on group 10 only.
             /// </summary>
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            internal bool IsGroup10(GLGroupChartOfAccountsTable i) => i.idGroup == 10L;
+            internal bool IsGroup10(GLGroupChartOfAccountsTable i) => i.id == 10L;
 
             /// <summary>
             /// Exact match on group 11 only.
             /// </summary>
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            internal bool IsGroup11(GLGroupChartOfAccountsTable i) => i.idGroup == 11L;
+            internal bool IsGroup11(GLGroupChartOfAccountsTable i) => i.id == 11L;
 
             /// <summary>
             /// Exact match on group 12 only. Any group number outside 7 to 12 is matched by none of
             /// these members.
             /// </summary>
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            internal bool IsGroup12(GLGroupChartOfAccountsTable i) => i.idGroup == 12L;
+            internal bool IsGroup12(GLGroupChartOfAccountsTable i) => i.id == 12L;
         }
 
         /// <summary>

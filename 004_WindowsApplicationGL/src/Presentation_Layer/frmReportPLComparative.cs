@@ -599,7 +599,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int i = 0; i < this.subHeaders.Count; i++)
             {
-                this.subHeaders[i].idGroup = this.GetGroupId(this.subHeaders[i].headerAccount);
+                this.subHeaders[i].id = this.GetGroupId(this.subHeaders[i].headerAccount);
             }
         }
 

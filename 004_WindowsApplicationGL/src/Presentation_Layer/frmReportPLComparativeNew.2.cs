@@ -161,7 +161,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Profit-centre reports exclude department 1 from accounts, master entries and
                 // inventory alike.
                 allAccountsData = allAccountsData.FindAll(z => z.idDept != 1);
-                masterEntries = masterEntries.FindAll(z => z.idDept != 1);
+                masterEntries = masterEntries.FindAll(z => z.idDepartment != 1);
                 if (allInventoryAccountsData != null)
                     allInventoryAccountsData = allInventoryAccountsData.FindAll(z => z.idDept != 1);
             }
@@ -169,14 +169,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // Here only department 2 is kept, filtering in place; allAccountsData is left as
                 // it was.
-                masterEntries.RemoveAll(z => z.idDept != 2);
+                masterEntries.RemoveAll(z => z.idDepartment != 2);
                 if (allInventoryAccountsData != null)
                     allInventoryAccountsData.RemoveAll(z => z.idDept != 2);
             }
             else
             {
                 allAccountsData = allAccountsData.FindAll(z => z.idDept == allYearsOptions.idDept);
-                masterEntries = masterEntries.FindAll(z => z.idDept == allYearsOptions.idDept);
+                masterEntries = masterEntries.FindAll(z => z.idDepartment == allYearsOptions.idDept);
                 if (allInventoryAccountsData != null)
                     allInventoryAccountsData = allInventoryAccountsData.FindAll(z => z.idDept == allYearsOptions.idDept);
             }
@@ -223,7 +223,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         DateTime begInventoryStartDate = new DateTime((options.startDate.Value.Year), 1, 1);
                         DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
-                        var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                        var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                         // Example: an opening balance of 1,000 plus 250 of activity from 1 January
                         // to the day before the start gives a beginning inventory of 1,250.
                         res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
@@ -233,7 +233,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     DateTime begInventoryStartDate = new DateTime((options.startDate.Value.Year), 1, 1);
                     DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
-                    var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                    var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                     
                     res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
@@ -254,7 +254,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         DateTime begInventoryStartDate = startFisYear;
                         DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
-                        var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                        var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                         res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
                     }
                 }
@@ -262,7 +262,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     DateTime begInventoryStartDate = startFisYear;
                     DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
-                    var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                    var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                     res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
             }
@@ -272,7 +272,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
 
                 DateTime endInventoryStartDate = (DateTime)options.startDate;
-                var result = allAccountsData.FindAll(z => z.systemDate >= endInventoryStartDate);
+                var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);
                 // Ending inventory is all account activity from the start date onward minus
                 // beginning inventory, so it depends on begInventory.currPeriodAmt having been set
                 // above.
@@ -281,7 +281,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 DateTime endInventoryStartDate = (DateTime)options.startDate;
-                var result = allAccountsData.FindAll(z => z.systemDate >= endInventoryStartDate);
+                var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);
                 res = (decimal)result.Sum(z => z.currPeriodAmt) - begInventory.currPeriodAmt;
             }
             endInventory.currPeriodAmt = res;
@@ -307,7 +307,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // month. Example: a start in April ends on 31 March.
                     DateTime inventoryEndDate = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month - 1,
                                                                   DateTime.DaysInMonth(options.startDate.Value.Year, options.startDate.Value.Month - 1));
-                    var temp = allInventoryAccountsData.FindAll(z => z.systemDate >= inventoryStartDate && z.systemDate <= inventoryEndDate);
+                    var temp = allInventoryAccountsData.FindAll(z => z.entryDate >= inventoryStartDate && z.entryDate <= inventoryEndDate);
                     // Each row adds balanceAmt minus ytdAmt rather than currPeriodAmt.
                     result = openingBalance + (decimal)temp.Sum(z => z.balanceAmt - z.ytdAmt);
                 }
@@ -317,7 +317,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // get for start of period to end...
 
-                 var temp = allAccountsData.FindAll(z => z.systemDate >= inventoryStartDate);
+                 var temp = allAccountsData.FindAll(z => z.entryDate >= inventoryStartDate);
                 // Ending inventory subtracts the opening balance from the activity total.
                 result = (decimal)temp.Sum(z => z.currPeriodAmt) + -1 * openingBalance; ;
             }
@@ -362,7 +362,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         DateTime begInventoryStartDate = new DateTime((previousYearDate.startDate.Value.Year), 1, 1);
                         DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
-                        var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                        var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                         res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
                     }
                 }
@@ -370,7 +370,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     DateTime begInventoryStartDate = new DateTime((previousYearDate.startDate.Value.Year), 1, 1);
                     DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
-                    var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                    var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                     res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
             }
@@ -390,7 +390,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         DateTime begInventoryStartDate = startFisYear;
                         DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
-                        var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                        var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                         res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
                     }
                 }
@@ -398,7 +398,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     DateTime begInventoryStartDate = startFisYear;
                     DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
-                    var result = allInventoryAccountsData.FindAll(z => z.systemDate >= begInventoryStartDate && z.systemDate <= begInventoryEndDate);
+                    var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                     res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
             }
@@ -407,14 +407,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (glSetUp.businessYearEnd.Equals("12"))
             {
                 DateTime endInventoryStartDate = previousYearDate.startDate.Value;
-                var result = allAccountsData.FindAll(z => z.systemDate >= endInventoryStartDate);
+                var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);
                 // Depends on begInventory.priorYearCurrAmt being set just above.
                 res = (decimal)result.Sum(z => z.currPeriodAmt) - begInventory.priorYearCurrAmt;
             }
             else
             {
                 DateTime endInventoryStartDate = previousYearDate.startDate.Value;
-                var result = allAccountsData.FindAll(z => z.systemDate >= endInventoryStartDate);
+                var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);
                 res = (decimal)result.Sum(z => z.currPeriodAmt) - begInventory.priorYearCurrAmt;
             }
             endInventory.priorYearCurrAmt = res;
@@ -443,7 +443,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     DateTime inventoryEndDate = new DateTime(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1,
                                                                   DateTime.DaysInMonth(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1));
-                    var temp = allInventoryAccountsData.FindAll(z => z.systemDate >= inventoryStartDate && z.systemDate <= inventoryEndDate);
+                    var temp = allInventoryAccountsData.FindAll(z => z.entryDate >= inventoryStartDate && z.entryDate <= inventoryEndDate);
                     result = openingBalance + (decimal)temp.Sum(z => z.balanceAmt - z.ytdAmt);
                 }
 
@@ -451,7 +451,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else if (inventoryType == 1) // Ending Inventory
             {
                 // get for start of period to end...
-                var temp = allAccountsData.FindAll(z => z.systemDate >= inventoryStartDate);
+                var temp = allAccountsData.FindAll(z => z.entryDate >= inventoryStartDate);
                 // Sums priorYearCurrAmt for each row rather than currPeriodAmt.
                 result = (decimal)temp.Sum(z => z.priorYearCurrAmt) + -1 * openingBalance; 
             }

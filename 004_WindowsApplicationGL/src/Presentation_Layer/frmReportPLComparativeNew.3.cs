@@ -37,8 +37,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                         DateTime.DaysInMonth(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1));
                     var entries = allInventoryAccountsData.FindAll(delegate (ReportPLComparativeTable r)
                     {
-                        return r.date.Value.CompareTo(inventoryStartDate) >= 0 &&
-                          r.date.Value.CompareTo(inventoryEndDate) <= 0 && r.idChartOfAccounts == inventoryInfo.id;
+                        return r.entryDate.Value.CompareTo(inventoryStartDate) >= 0 &&
+                          r.entryDate.Value.CompareTo(inventoryEndDate) <= 0 && r.idChartOfAccounts == inventoryInfo.id;
                     });
                     // Beginning inventory is the opening balance plus all movements from 1 January
                     // up to that month end.
@@ -51,8 +51,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // allInventoryAccountsData.
                 var entries = allAccountsData.FindAll(delegate (ReportPLComparativeTable r)
                 {
-                    return r.date.Value.CompareTo(inventoryStartDate) >= 0 &&
-                      r.date.Value.CompareTo(changeDate.endDate) <= 0 && r.idChartOfAccounts == inventoryInfo.id;
+                    return r.entryDate.Value.CompareTo(inventoryStartDate) >= 0 &&
+                      r.entryDate.Value.CompareTo(changeDate.endDate) <= 0 && r.idChartOfAccounts == inventoryInfo.id;
                 });
                 // Ending inventory is the year-to-date movement minus the opening balance.
                 amount = entries.Sum(c => c.amount) - openingBalance;
@@ -332,8 +332,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(delegate (ReportPLComparativeTable r)
             {
-                return r.date.Value.CompareTo(options.startDate) >= 0 &&
-                  r.date.Value.CompareTo(options.endDate) <= 0;
+                return r.entryDate.Value.CompareTo(options.startDate) >= 0 &&
+                  r.entryDate.Value.CompareTo(options.endDate) <= 0;
             });
 
             return entries;
@@ -345,8 +345,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // The prior period is the current range moved back exactly one year; AddYears maps
                 // 29 February to 28 February.
-                return r.date.Value.CompareTo(options.startDate.Value.AddYears(-1)) >= 0 &&
-                  r.date.Value.CompareTo(options.endDate.Value.AddYears(-1)) <= 0;
+                return r.entryDate.Value.CompareTo(options.startDate.Value.AddYears(-1)) >= 0 &&
+                  r.entryDate.Value.CompareTo(options.endDate.Value.AddYears(-1)) <= 0;
             });
 
             return entries;
@@ -356,8 +356,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(delegate (ReportPLComparativeTable r)
             {
-                return r.date.Value.CompareTo(options.startDate) >= 0 &&
-                  r.date.Value.CompareTo(options.endDate) <= 0;
+                return r.entryDate.Value.CompareTo(options.startDate) >= 0 &&
+                  r.entryDate.Value.CompareTo(options.endDate) <= 0;
             });
 
             return entries;
@@ -367,8 +367,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(delegate (ReportPLComparativeTable r)
             {
-                return r.date.Value.CompareTo(options.startDate.Value.AddYears(-1)) >= 0 &&
-                  r.date.Value.CompareTo(options.endDate.Value.AddYears(-1)) <= 0;
+                return r.entryDate.Value.CompareTo(options.startDate.Value.AddYears(-1)) >= 0 &&
+                  r.entryDate.Value.CompareTo(options.endDate.Value.AddYears(-1)) <= 0;
             });
 
             return entries;
@@ -395,8 +395,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(delegate (ReportPLComparativeTable r)
             {
-                return r.date.Value.CompareTo(changeDate.startDate) >= 0 &&
-                  r.date.Value.CompareTo(changeDate.endDate) <= 0;
+                return r.entryDate.Value.CompareTo(changeDate.startDate) >= 0 &&
+                  r.entryDate.Value.CompareTo(changeDate.endDate) <= 0;
             });
 
             return entries;
@@ -468,19 +468,19 @@ namespace WindowsApplication_GL.Presentation_Layer
             // value reads one department's row, and zero when none exists.
             if (idDept == 0) //all departments -- options.idDept
             {
-                amt = masterEntries.FindAll(r => r.accountYear == year &&
+                amt = masterEntries.FindAll(r => r.beginningYear == year &&
                 r.idChartOfAccounts == idCoa).Sum(c => c.openingBalance);
             }
             else if (idDept == -1) //consolidated
             {
-                amt = masterEntries.FindAll(r => r.accountYear == year &&
+                amt = masterEntries.FindAll(r => r.beginningYear == year &&
                 r.idChartOfAccounts == idCoa).Sum(c => c.openingBalance);
             }
             else // specific department
             {
                 // Find returns only the first matching row, so duplicate rows for one department,
                 // year and account are not added together.
-                masterEntry = masterEntries.Find(r => r.idDepartment == idDept && r.accountYear == year &&
+                masterEntry = masterEntries.Find(r => r.idDepartment == idDept && r.beginningYear == year &&
                  r.idChartOfAccounts == idCoa);
 
                 if (masterEntry != null)

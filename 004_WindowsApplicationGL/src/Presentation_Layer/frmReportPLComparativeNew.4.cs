@@ -18,10 +18,10 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             GLMasterTable entry = null;
             decimal openingBalance = 0.0M;
-            if (idDept == 0) openingBalance = masterEntries.FindAll(m => m.year == year && m.idCoa == idCoa).Sum(m => m.openingBalance);
-            else if (idDept == -1) openingBalance = masterEntries.FindAll(m => m.year == year && m.idDept <= 0).Sum(m => m.openingBalance);
-            else if (idDept == -2) openingBalance = masterEntries.FindAll(m => m.year == year && m.idDept >= 0).Sum(m => m.openingBalance);
-            else entry = masterEntries.Find(m => m.year == year && m.idCoa == idCoa && m.idDept == idDept);
+            if (idDept == 0) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idChartOfAccounts == idCoa).Sum(m => m.openingBalance);
+            else if (idDept == -1) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idDepartment <= 0).Sum(m => m.openingBalance);
+            else if (idDept == -2) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idDepartment >= 0).Sum(m => m.openingBalance);
+            else entry = masterEntries.Find(m => m.beginningYear == year && m.idChartOfAccounts == idCoa && m.idDepartment == idDept);
             // The entry is assigned only in the single-department branch. When no row matches, the
             // result stays 0.
             if (entry != null) openingBalance = entry.openingBalance;
@@ -35,13 +35,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             // With no departments loaded, only the first matching row is read instead of a sum.
             // This gives 0 when none exists.
             if (idDept == 0)
-                if (depts.Count == 0) entry = masterEntries.Find(m => m.year == year && m.idCoa == idCoa);
-                else openingBalance = masterEntries.FindAll(m => m.year == year && m.idCoa == idCoa).Sum(m => m.openingBalance);
+                if (depts.Count == 0) entry = masterEntries.Find(m => m.beginningYear == year && m.idChartOfAccounts == idCoa);
+                else openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idChartOfAccounts == idCoa).Sum(m => m.openingBalance);
             else
             {
                 // -1 here sums every department for this account, unlike -1 in the method above.
-                if (idDept == -1) openingBalance = masterEntries.FindAll(m => m.year == year && m.idCoa == idCoa).Sum(m => m.openingBalance);
-                else entry = masterEntries.Find(m => m.year == year && m.idCoa == idCoa && m.idDept == idDept);
+                if (idDept == -1) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idChartOfAccounts == idCoa).Sum(m => m.openingBalance);
+                else entry = masterEntries.Find(m => m.beginningYear == year && m.idChartOfAccounts == idCoa && m.idDepartment == idDept);
             }
             if (entry != null) openingBalance = entry.openingBalance;
             return openingBalance;

@@ -39,11 +39,11 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     // Only INCOME-typed rows open a sub-header group. If no SUB header matches
                     // this group ID, the Find returns null and the next line throws.
-                    GLGroupChartOfAccountsTable rangeSubHeaderAccount = subHeaders.Find(delegate(GLGroupChartOfAccountsTable header) { return accountEntries[i].accountGroupID == header.groupID && header.headerType == "SUB"; });
+                    GLGroupChartOfAccountsTable rangeSubHeaderAccount = subHeaders.Find(delegate(GLGroupChartOfAccountsTable header) { return accountEntries[i].accountGroupID == header.id && header.headerType == "SUB"; });
                     // All INCOME rows of the group are collected across the whole list, not only
                     // those after i. The subtotal therefore covers the whole group even if its
                     // rows are split.
-                    accountGroupList = accountEntries.FindAll(delegate(ReportPLComparativeTable entry) { return entry.accountGroupID == rangeSubHeaderAccount.groupID && entry.accountType == "INCOME"; });
+                    accountGroupList = accountEntries.FindAll(delegate(ReportPLComparativeTable entry) { return entry.accountGroupID == rangeSubHeaderAccount.id && entry.accountType == "INCOME"; });
 
                     newAccountTable = new ReportPLComparativeTable();
                     // Header and total rows carry a leading NUL and a NUL account type. This keeps
@@ -232,7 +232,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    dept = depts.Find(delegate(MainDepartmentsTable header) { return header.recordID == options.idDept; });
+                    dept = depts.Find(delegate(MainDepartmentsTable header) { return header.id == options.idDept; });
                     if (dept != null)
                         deptStr = dept.departmentName + " (" + dept.departmentID + ")";
                 }

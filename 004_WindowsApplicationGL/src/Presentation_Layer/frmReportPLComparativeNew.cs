@@ -213,7 +213,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int j = 0; j < subHeaders.Count; j++)
             {
-                subHeaders[j].idGroup = GetGroupId(subHeaders[j].headerAccount);
+                subHeaders[j].id = GetGroupId(subHeaders[j].headerAccount);
             }
         }
 

@@ -64,7 +64,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 						// filtered out of the first department's rows and come back empty.
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
-						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDept == options.idDept; });
+						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
 						// Inventory is narrowed only when the list was loaded. Once narrowed it
 						// stays the last department's slice, so later reports in the same run see
 						// that slice rather than the full set.
@@ -112,7 +112,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
-						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDept == options.idDept; });
+						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
 
 						List<ReportPLTable> tempData = buildDataForPLReport(options);
 						tempData[tempData.Count - 1].pageOptions = "PAGEBREAK";
@@ -152,7 +152,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
-						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDept == options.idDept; });
+						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
 
 						List<ReportPLTable> tempData = buildDataForPLReport(options);
 						tempData[tempData.Count - 1].pageOptions = "PAGEBREAK";
@@ -192,7 +192,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
-						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDept == options.idDept; });
+						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
 
 						List<ReportPLTable> tempData = buildDataForPLReport(options);
 						tempData[tempData.Count - 1].pageOptions = "PAGEBREAK";
@@ -228,7 +228,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
-						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDept == options.idDept; });
+						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
 
 						List<ReportPLTable> tempData = buildDataForPLSupportingScheduleReport(options);
 						tempData[tempData.Count - 1].pageOptions = "PAGEBREAK";
@@ -263,7 +263,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
-						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDept == options.idDept; });
+						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
 
 						List<ReportPLTable> tempData = buildDataForPLSupportingScheduleReport(options);
 						tempData[tempData.Count - 1].pageOptions = "PAGEBREAK";
@@ -299,7 +299,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
-						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDept == options.idDept; });
+						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
 
 						List<ReportPLTable> tempData = buildDataForPLSupportingScheduleReport(options);
 						tempData[tempData.Count - 1].pageOptions = "PAGEBREAK";

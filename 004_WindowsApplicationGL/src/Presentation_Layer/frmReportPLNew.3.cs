@@ -118,8 +118,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // with the opposite sign. Percentages share that sign.
                 int sign = getGroupSign(tempCoas[i]);
 
-                int start = tempCoas[i].accountNumber;
-                int end = tempCoas[i].accountConsolidateThru;
+                int start = (int)tempCoas[i].accountNumber;
+                int end = (int)tempCoas[i].accountConsolidateThru;
                 List<ChartOfAccountsTable> tempCoas2 = coas.FindAll(x => x.accountNumber >= start &&
                                                                 x.accountNumber <= end);
 
@@ -322,8 +322,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         DateTime dtInventoryStart = new DateTime(options.startDate.Value.Year, 1, 1);
                         DateTime dtInventoryEnd = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month, options.startDate.Value.Day - 1);
-                        List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.tjDate.Value >= dtInventoryStart &&
-                                                                                                          x.tjDate.Value <= dtInventoryEnd);
+                        List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.entryDate.Value >= dtInventoryStart &&
+                                                                                                          x.entryDate.Value <= dtInventoryEnd);
 
 
                         rptInvBeg.fromToAccountTotal = subsetInventoryAcctEntries.Sum(x => x.ytdAccountTotal) + enteredOpeningBalance;
@@ -339,8 +339,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                                                            options.startDate.Value.Month - 1,
                                                            DateTime.DaysInMonth(options.startDate.Value.Year,
                                                                                 options.startDate.Value.Month - 1));
-                    List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.tjDate.Value >= dtInventoryStart &&
-                                                                                                      x.tjDate.Value <= dtInventoryEnd);
+                    List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.entryDate.Value >= dtInventoryStart &&
+                                                                                                      x.entryDate.Value <= dtInventoryEnd);
 
                     rptInvBeg.fromToAccountTotal = subsetInventoryAcctEntries.Sum(x => x.ytdAccountTotal) + enteredOpeningBalance;
                 }
@@ -368,8 +368,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                         DateTime dtInventoryStart = yearStart;
                         DateTime dtInventoryEnd = options.startDate.Value.AddDays(-1);
-                        List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.tjDate.Value >= dtInventoryStart &&
-                                                                                                          x.tjDate.Value <= dtInventoryEnd);
+                        List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.entryDate.Value >= dtInventoryStart &&
+                                                                                                          x.entryDate.Value <= dtInventoryEnd);
 
 
                         rptInvBeg.fromToAccountTotal = subsetInventoryAcctEntries.Sum(x => x.ytdAccountTotal) + enteredOpeningBalance;
@@ -381,8 +381,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     DateTime dtInventoryStart = yearStart;
                     DateTime dtInventoryEnd = options.startDate.Value.AddDays(-1);
-                    List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.tjDate.Value >= dtInventoryStart &&
-                                                                                                      x.tjDate.Value <= dtInventoryEnd);
+                    List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.entryDate.Value >= dtInventoryStart &&
+                                                                                                      x.entryDate.Value <= dtInventoryEnd);
 
                     rptInvBeg.fromToAccountTotal = subsetInventoryAcctEntries.Sum(x => x.ytdAccountTotal) + enteredOpeningBalance;
                 }
@@ -406,27 +406,27 @@ namespace WindowsApplication_GL.Presentation_Layer
                 DateTime dtEndingStart = options.startDate.Value;
                 // Ending inventory reads the general year-to-date entry list, not
                 // inventoryEntriesYTD. tjDate must have a value, or .Value throws.
-                endingInvAcctEntries = acctEntriesYTDAsOf.FindAll(x => x.tjDate.Value >= dtEndingStart &&
-                                                                             x.tjDate.Value <= options.endDate.Value);
+                endingInvAcctEntries = acctEntriesYTDAsOf.FindAll(x => x.entryDate.Value >= dtEndingStart &&
+                                                                             x.entryDate.Value <= options.endDate.Value);
 
                 DateTime yearStart1 = new DateTime(options.startDate.Value.Year, 1, 1);
                 DateTime dtEndingStartYTD = yearStart1;
 
-                endingInvAcctEntriesYTD = acctEntriesYTDAsOf.FindAll(x => x.tjDate.Value >= dtEndingStartYTD &&
-                                                                     x.tjDate.Value <= options.endDate.Value);
+                endingInvAcctEntriesYTD = acctEntriesYTDAsOf.FindAll(x => x.entryDate.Value >= dtEndingStartYTD &&
+                                                                     x.entryDate.Value <= options.endDate.Value);
             }
             else
             {
                 DateTime dtEndingStart = options.startDate.Value;
-                endingInvAcctEntries = acctEntriesYTDAsOf.FindAll(x => x.tjDate.Value >= dtEndingStart &&
-                                                                             x.tjDate.Value <= options.endDate.Value);
+                endingInvAcctEntries = acctEntriesYTDAsOf.FindAll(x => x.entryDate.Value >= dtEndingStart &&
+                                                                             x.entryDate.Value <= options.endDate.Value);
 
                 int yearEnding = int.Parse(glSetUp.businessYearEnd);
                 DateTime yearStart = GetStartOfFinancialYear(options.startDate.Value, yearEnding + 1);
 
                 DateTime dtEndingStartYTD = yearStart;
-                endingInvAcctEntriesYTD = acctEntriesYTDAsOf.FindAll(x => x.tjDate.Value >= dtEndingStartYTD &&
-                    x.tjDate.Value <= options.endDate.Value);
+                endingInvAcctEntriesYTD = acctEntriesYTDAsOf.FindAll(x => x.entryDate.Value >= dtEndingStartYTD &&
+                    x.entryDate.Value <= options.endDate.Value);
             }
 
             // Ending inventory equals the period entries minus the beginning inventory. For

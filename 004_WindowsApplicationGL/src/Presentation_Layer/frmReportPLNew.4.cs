@@ -60,7 +60,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 						inventoryEndDate = options.endDate.Value;
 						List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
 						  {
-							  return entry.id == inventoryInfo.id && entry.transDate >= inventoryStartDate && entry.transDate <= inventoryEndDate;
+							  return entry.id == inventoryInfo.id && entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate;
 						  });
 						currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.credit) + dbamount;
 					}
@@ -72,7 +72,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 					inventoryEndDate = options.endDate.Value;
 					List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
 					{ return entry.id == inventoryInfo.id &&
-						entry.transDate >= inventoryStartDate && entry.transDate <= inventoryEndDate; });
+						entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate; });
 					currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.debit) + dbamount;
 
 				}
@@ -93,7 +93,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 						inventoryEndDate = options.endDate.Value;
 						List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
 						{ return entry.id == inventoryInfo.id &&
-							entry.transDate >= inventoryStartDate && entry.transDate <= inventoryEndDate; });
+							entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate; });
 						currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.credit) + dbamount;
 					}
 				}
@@ -103,7 +103,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 					inventoryEndDate = options.endDate.Value;
 					List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
 					{ return entry.id == inventoryInfo.id &&
-						entry.transDate >= inventoryStartDate && entry.transDate <= inventoryEndDate; });
+						entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate; });
 					currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.debit) + dbamount;
 
 				}
@@ -126,14 +126,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 				entriesYTD = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
 					return entry.id == inventoryEndInfo.id &&
-						entry.transDate >= endingInventoryStartDate && entry.transDate <= options.endDate;
+						entry.entryDate >= endingInventoryStartDate && entry.entryDate <= options.endDate;
 				});
 
 				endingInventoryStartDate = new DateTime(options.startDate.Value.Year, 1, 1);
 				entriesYTDAsOf = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
 					return entry.id == inventoryEndInfo.id &&
-						entry.transDate <= options.endDate;
+						entry.entryDate <= options.endDate;
 				});
 				
 			}
@@ -144,7 +144,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 				entriesYTD = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
 					return entry.id == inventoryEndInfo.id &&
-						entry.transDate >= endingInventoryStartDate && entry.transDate <= options.endDate;
+						entry.entryDate >= endingInventoryStartDate && entry.entryDate <= options.endDate;
 				});
 				int endMonth = int.Parse(glSetUp.businessYearEnd);
 			 
@@ -153,7 +153,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 				entriesYTDAsOf = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
 					return entry.id == inventoryEndInfo.id &&
-						entry.transDate <= options.endDate;
+						entry.entryDate <= options.endDate;
 				});
 			}
 			

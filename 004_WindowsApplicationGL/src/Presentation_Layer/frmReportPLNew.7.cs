@@ -149,8 +149,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             // for several departments add together. With no matching rows the result is 0.
             amount = masterEntries.FindAll(delegate(GLMasterTable master)
             {
-                return master.idCOA == idCoa;
-            }).Sum(m => m.begBal);
+                return master.idChartOfAccounts == idCoa;
+            }).Sum(m => m.openingBalance);
 
             return amount;
         }
@@ -202,7 +202,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 acctEntriesFromToALL = glc.populatePLTable(accountOptions);
                 acctEntriesFromToALL.RemoveAll(pl => pl.idDept != Globals.alldept);
                 masterEntriesALL = glc.populateGLMasterByYear(accountOptions.startDate.Value.Year);
-                masterEntriesALL.RemoveAll(master => master.idDept != Globals.alldept);
+                masterEntriesALL.RemoveAll(master => master.idDepartment != Globals.alldept);
             }
 
             // With a December 31 year end, YTD runs from January 1 of the end date's year through
@@ -266,7 +266,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // in the YTD branch above, because the -2 branch was not taken.
                 acctEntriesFromTo = acctEntriesFromTo.FindAll(pl => pl.idDept == Globals.alldept);
                 acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(pl => pl.idDept == Globals.alldept);
-                masterEntries = masterEntries.FindAll(master => master.idDept == Globals.alldept);
+                masterEntries = masterEntries.FindAll(master => master.idDepartment == Globals.alldept);
                 if (inventoryEntriesYTD != null)
                     inventoryEntriesYTD = inventoryEntriesYTD.FindAll(pl => pl.idDept == Globals.alldept);
             }
@@ -285,7 +285,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     return pl.idDept == accountOptions.idDept;
                 });
                 masterEntries = masterEntries.FindAll(delegate(GLMasterTable master) {
-                    return master.idDept == accountOptions.idDept;
+                    return master.idDepartment == accountOptions.idDept;
                 });
                 if (inventoryEntriesYTD != null)
                     inventoryEntriesYTD = inventoryEntriesYTD.FindAll(delegate(ReportPLTable pl) {
@@ -349,7 +349,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // the YTD start. With a non-December year end, that can be the calendar year
                 // before the end date.
                 masterEntriesALL = glc.populateGLMasterByYear(accountOptions.startDate.Value.Year);
-                masterEntriesALL.RemoveAll(master => master.idDept != Globals.alldept);
+                masterEntriesALL.RemoveAll(master => master.idDepartment != Globals.alldept);
             }
             else masterEntries = glc.populateGLMasterByYear(accountOptions.startDate.Value.Year);
             
@@ -380,7 +380,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 acctEntriesFromTo = acctEntriesFromTo.FindAll(pl => pl.idDept == Globals.alldept);
                 acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(pl => pl.idDept == Globals.alldept);
-                masterEntries = masterEntries.FindAll(master => master.idDept == Globals.alldept);
+                masterEntries = masterEntries.FindAll(master => master.idDepartment == Globals.alldept);
                 if (inventoryEntriesYTD != null)
                     inventoryEntriesYTD = inventoryEntriesYTD.FindAll(pl => pl.idDept == Globals.alldept);
             }
@@ -401,7 +401,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 });
                 masterEntries = masterEntries.FindAll(delegate(GLMasterTable master)
                 {
-                    return master.idDept == accountOptions.idDept;
+                    return master.idDepartment == accountOptions.idDept;
                 });
                 if (inventoryEntriesYTD != null)
                     inventoryEntriesYTD = inventoryEntriesYTD.FindAll(delegate(ReportPLTable pl)
@@ -532,7 +532,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 acctEntriesYTDAsOf = acctEntriesYTDAsOf.FindAll(
                         pl => pl.idDept == Globals.alldept);
                 masterEntries = masterEntries.FindAll(
-                        master => master.idDept == Globals.alldept);
+                        master => master.idDepartment == Globals.alldept);
                 if (inventoryEntriesYTD != null) inventoryEntriesYTD = inventoryEntriesYTD.FindAll(
                         pl => pl.idDept == Globals.alldept);
             }
@@ -541,7 +541,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // For option -2 the _ALL lists are reduced in place to Globals.deptNone rows.
                 // These lists must have been loaded above, or this call fails on null.
                 masterEntriesALL.RemoveAll(
-                        master => master.idDept != Globals.deptNone);
+                        master => master.idDepartment != Globals.deptNone);
                 acctEntriesFromToALL.RemoveAll(
                         pl => pl.idDept != Globals.deptNone);
                 acctEntriesYTDAsOfALL.RemoveAll(
@@ -561,7 +561,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     return pl.idDept == accountOptions.idDept;
                 });
                 masterEntries = masterEntries.FindAll(delegate(GLMasterTable master) {
-                    return master.idDept == accountOptions.idDept;
+                    return master.idDepartment == accountOptions.idDept;
                 });
                 if (inventoryEntriesYTD != null) inventoryEntriesYTD = inventoryEntriesYTD.FindAll(delegate(ReportPLTable pl) {
                     return pl.idDept == accountOptions.idDept;

@@ -49,7 +49,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 // Declare the variables taken from the chart of accounts
                 var accountNumber = chartOfAccountsTable.accountNumber;
-                var description = chartOfAccountsTable.description;
+                var description = chartOfAccountsTable.accountName;
                 var showTextdescription = chartOfAccountsTable.showTextdescription;
                 var showHeader = chartOfAccountsTable.showHeader;
                 var showTopHeader = chartOfAccountsTable.showTopHeader;
@@ -64,42 +64,42 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // credit. FirstOrDefault takes only the first group with that id, so a second
                 // range under the same id is never checked. The groups are tried in order, and the
                 // first range that matches wins.
-                if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 7L))) != null
+                if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 7L))) != null
                     && accountNumber >= glg.startAccount
                     && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 8L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 8L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 9L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 9L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 10L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 10L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 11L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 11L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 12L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 12L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
@@ -323,7 +323,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 // Declare the variables taken from the chart of accounts
                 var accountNumber = chartOfAccountsTable.accountNumber;
-                var description = chartOfAccountsTable.description;
+                var description = chartOfAccountsTable.accountName;
                 var showTextdescription = chartOfAccountsTable.showTextdescription;
                 var showHeader = chartOfAccountsTable.showHeader;
                 var showTopHeader = chartOfAccountsTable.showTopHeader;
@@ -334,42 +334,42 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Calculate debit/credit amounts based on group conditions
                 Decimal debitAmount;
                 Decimal creditAmount;
-                if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 7L))) != null
+                if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 7L))) != null
                     && accountNumber >= glg.startAccount
                     && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 8L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 8L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 9L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 9L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 10L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 10L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 11L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 11L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
                     debitAmount = 0M;
                     creditAmount = 0M;
                 }
-                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.idGroup == 12L))) != null
+                else if ((glg = this.gGroupsCoa.FirstOrDefault<GLGroupChartOfAccountsTable>((Func<GLGroupChartOfAccountsTable, bool>)(i => i.id == 12L))) != null
                          && accountNumber >= glg.startAccount
                          && accountNumber <= glg.endAccount)
                 {
@@ -746,7 +746,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.gPLAccounts.Rows.Add(new object[21]
             {
         (object) chartOfAccountsTable.accountNumber,
-        (object) chartOfAccountsTable.description,
+        (object) chartOfAccountsTable.accountName,
         (object) string.Format("{0:N0}", (object) num8),
         chartOfAccountsTable.accountTotalTypeId != 2 ? (object) string.Format("{0:N2}", ( object) num10) : (object) "",
         (object) string.Format("{0:N0}", (object) num11),
@@ -916,7 +916,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 this.gPLAccounts.Rows.Add(new object[21]
                 {
           (object) inventoryInfo.accountNumber,
-          (object) inventoryInfo.description,
+          (object) inventoryInfo.accountName,
           (object) string.Format("{0:N0}", (object) num7),
           inventoryInfo.accountTotalTypeId != 2 ? (object) string.Format("{0:N2}", (object) num9) : (object) "",
           (object) string.Format("{0:N0}", (object) num10),

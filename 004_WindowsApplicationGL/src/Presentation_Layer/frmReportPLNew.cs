@@ -158,7 +158,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int i = 0; i < subHeaders.Count; i++)
             {
-                subHeaders[i].idGroup = GetGroupId(subHeaders[i].headerAccount);
+                subHeaders[i].id = GetGroupId(subHeaders[i].headerAccount);
             }
         }
 
@@ -185,7 +185,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Only the first department whose ID is 1 and whose name is exactly "GENERAL" is
             // removed. The name match is case-sensitive. Any other departments are left as they
             // are.
-            int removeIndex = departments.FindIndex(x => x.departmentID == 1 && x.departmentName == "GENERAL");
+            int removeIndex = departments.FindIndex(x => x.id == 1 && x.departmentName == "GENERAL");
             if (removeIndex != -1)
                 departments.RemoveAt(removeIndex);
 

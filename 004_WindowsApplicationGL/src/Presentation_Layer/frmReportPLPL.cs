@@ -28,8 +28,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Every amount in the group is multiplied by this sign so that the whole group is
                 // shown with one orientation.
                 int groupSign = getGroupSign(headerAccounts[a]);
-                accountStart = headerAccounts[a].accountNumber;
-                accountEnd = headerAccounts[a].accountConsolidateThru;
+                accountStart = (int)headerAccounts[a].accountNumber;
+                accountEnd = (int)headerAccounts[a].accountConsolidateThru;
                 coaTBAccounts = coas.FindAll(delegate (ChartOfAccountsTable t) { return t.accountNumber >= accountStart && t.accountNumber <= accountEnd; });
                 for (int i = 0; i < coaTBAccounts.Count; i++)
                 {
@@ -111,7 +111,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (options.idDept != 0)
             {
                 if (options.idDept != -1)
-                    dept = depts.Find(delegate (MainDepartmentsTable t) { return t.idDept == options.idDept; });
+                    dept = depts.Find(delegate (MainDepartmentsTable t) { return t.id == options.idDept; });
             }
             string deptStr = string.Empty;
             if (dept != null)
