@@ -247,7 +247,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 if (apLedgerEntriesFiltered.Count >= this.grdCheckWriting.Rows.Count)
                     this.grdCheckWriting.Rows.Add();
                 if (apLedgerEntry.vendorItemDesc != String.Empty)
-                    this.grdCheckWriting[rowCount, 1] = apLedgerEntry.vendorItemDesc;
+                    this.grdCheckWriting[rowCount, 2] = apLedgerEntry.vendorItemDesc;
                 else
                 {
                     MainVendor v = allVendors.Find(i => i.id == apLedgerEntry.idVendor);
@@ -277,6 +277,8 @@ namespace WindowsApplication_AP.Presentation_Layer
                     this.grdCheckWriting[rowCount, 11] = true;
                 else
                     this.grdCheckWriting[rowCount, 11] = false;
+                // Not selected for payment until the user checks it.
+                this.grdCheckWriting[rowCount, 13] = false;
                 rowCount++;
             }
             #endregion
@@ -378,18 +380,18 @@ namespace WindowsApplication_AP.Presentation_Layer
             List<VendorDisplay> vendorEntries = new List<VendorDisplay>();
             VendorDisplay vendor = null;
 
-            // The loop starts at 1 to skip the header row. Rows with nothing in column 1 are
+            // The loop starts at 1 to skip the header row. Rows with nothing in column 2 are
             // ignored.
             for (int i = 1; i < this.grdCheckWriting.Rows.Count; i++)
             {
-                if (this.grdCheckWriting[i, 1] != null)
+                if (this.grdCheckWriting[i, 2] != null)
                 {
                     bool selected = (bool)this.grdCheckWriting[i, 13];
                     if (selected)
                     {
                         vendor = new VendorDisplay();
                         vendor.vendorName = this.grdCheckWriting[i, 2].ToString();
-                        vendor.amtToPay = decimal.Parse(this.grdCheckWriting[i, 6].ToString());
+                        vendor.amtToPay = decimal.Parse(this.grdCheckWriting[i, 8].ToString());
                         vendorEntries.Add(vendor);
                     }
                 }
@@ -569,7 +571,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             for (int i = 1; i < this.grdCheckWriting.Rows.Count; i++)
             {
-                if (this.grdCheckWriting[i, 1] != null)
+                if (this.grdCheckWriting[i, 2] != null)
                 {
                     bool selected = (bool)this.grdCheckWriting[i, 13];
                     if (selected)
@@ -805,7 +807,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             for (int row = 1; row < this.grdCheckWriting.Rows.Count; row++)
             {
-                if (this.grdCheckWriting[row, 1] != null)
+                if (this.grdCheckWriting[row, 2] != null)
                     if ((bool)this.grdCheckWriting[row, 13])
                     {
                         return true;
@@ -957,7 +959,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             for (int row = 1; row < grdCheckWriting.Rows.Count; row++)
             {
-                grdCheckWriting[row, 8] = true;
+                grdCheckWriting[row, 13] = true;
             }
             displayPaymentSelection();
         }
@@ -969,7 +971,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             for (int row = 1; row < grdCheckWriting.Rows.Count; row++)
             {
-                grdCheckWriting[row, 8] = false;
+                grdCheckWriting[row, 13] = false;
             }
         }
 
