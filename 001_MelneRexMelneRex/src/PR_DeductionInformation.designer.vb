@@ -35,6 +35,12 @@ Public Class PR_DeductionInformation
 	
 	Private _DeductionBank As String
 	
+	Private _DeductionPay As System.Nullable(Of Decimal)
+	
+	Private _DeductionRunsID As System.Nullable(Of Integer)
+	
+	Private _CheckNumber As String
+	
 	Private _Main_CheckRegister As EntityRef(Of Main_CheckRegister)
 	
 	Private _PR_Descriptions As EntityRef(Of PR_Descriptions)
@@ -206,6 +212,54 @@ Public Class PR_DeductionInformation
 				Me.SendPropertyChanging
 				Me._DeductionBank = value
 				Me.SendPropertyChanged("DeductionBank")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DeductionPay", DbType:="Decimal(18,2)")>  _
+	Public Property DeductionPay() As System.Nullable(Of Decimal)
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Get
+			Return Me._DeductionPay
+		End Get
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Set
+			If (Me._DeductionPay.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._DeductionPay = value
+				Me.SendPropertyChanged("DeductionPay")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_DeductionRunsID", DbType:="Int")>  _
+	Public Property DeductionRunsID() As System.Nullable(Of Integer)
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Get
+			Return Me._DeductionRunsID
+		End Get
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Set
+			If (Me._DeductionRunsID.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._DeductionRunsID = value
+				Me.SendPropertyChanged("DeductionRunsID")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CheckNumber", DbType:="NVarChar(50)")>  _
+	Public Property CheckNumber() As String
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Get
+			Return Me._CheckNumber
+		End Get
+		<Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+		Set
+			If (String.Equals(Me._CheckNumber, value) = false) Then
+				Me.SendPropertyChanging
+				Me._CheckNumber = value
+				Me.SendPropertyChanged("CheckNumber")
 			End If
 		End Set
 	End Property

@@ -71,6 +71,52 @@ Partial Public Class PR_PayInformation
     Private _Pay09Retroactive As Nullable(Of Decimal)
     
     Private _Pay15MedicalPaid As Nullable(Of Decimal)
+
+    Private _Pay00Regular As Nullable(Of Decimal)
+
+    Private _Pay01Overtime As Nullable(Of Decimal)
+
+    Private _Pay02Vacation As Nullable(Of Decimal)
+
+    Private _Pay03Sick As Nullable(Of Decimal)
+
+    Private _Pay04WorkersComp As Nullable(Of Decimal)
+
+    Private _Pay05Premium As Nullable(Of Decimal)
+
+    Private _Pay06Holiday As Nullable(Of Decimal)
+
+    Private _Pay07Misc As Nullable(Of Decimal)
+
+    Private _Pay08JuryDuty As Nullable(Of Decimal)
+
+    Private _PayTypeLine As String
+
+    Private _EmployeeSubjectInfo As String
+
+    Private _EmployeeSubjectCdeNo As String
+
+    Private _EmployeeSubjectID As String
+
+    Private _CheckNumber As String
+
+    Private _HourlyRate As Nullable(Of Integer)
+
+    Private _HourlyRateAmount As Nullable(Of Decimal)
+
+    Private _Pay20NonTax As Nullable(Of Decimal)
+
+    Private _Pay21NonTaxVendorInsurance As Nullable(Of Decimal)
+
+    Private _PayCheckType As String
+
+    Private _PayTitle As String
+
+    Private _PayAddress As String
+
+    Private _PayCity As String
+
+    Private _PayState As String
     
     ''' <summary>
     ''' EntityRef is a structure, so these fields are usable without being assigned in the
@@ -200,6 +246,98 @@ Partial Public Class PR_PayInformation
     Partial Private Sub OnPay15MedicalPaidChanging(ByVal value As Nullable(Of Decimal))
     End Sub
     Partial Private Sub OnPay15MedicalPaidChanged()
+    End Sub
+    Partial Private Sub OnPay00RegularChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay00RegularChanged()
+    End Sub
+    Partial Private Sub OnPay01OvertimeChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay01OvertimeChanged()
+    End Sub
+    Partial Private Sub OnPay02VacationChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay02VacationChanged()
+    End Sub
+    Partial Private Sub OnPay03SickChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay03SickChanged()
+    End Sub
+    Partial Private Sub OnPay04WorkersCompChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay04WorkersCompChanged()
+    End Sub
+    Partial Private Sub OnPay05PremiumChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay05PremiumChanged()
+    End Sub
+    Partial Private Sub OnPay06HolidayChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay06HolidayChanged()
+    End Sub
+    Partial Private Sub OnPay07MiscChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay07MiscChanged()
+    End Sub
+    Partial Private Sub OnPay08JuryDutyChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay08JuryDutyChanged()
+    End Sub
+    Partial Private Sub OnPayTypeLineChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnPayTypeLineChanged()
+    End Sub
+    Partial Private Sub OnEmployeeSubjectInfoChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnEmployeeSubjectInfoChanged()
+    End Sub
+    Partial Private Sub OnEmployeeSubjectCdeNoChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnEmployeeSubjectCdeNoChanged()
+    End Sub
+    Partial Private Sub OnEmployeeSubjectIDChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnEmployeeSubjectIDChanged()
+    End Sub
+    Partial Private Sub OnCheckNumberChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnCheckNumberChanged()
+    End Sub
+    Partial Private Sub OnHourlyRateChanging(ByVal value As Nullable(Of Integer))
+    End Sub
+    Partial Private Sub OnHourlyRateChanged()
+    End Sub
+    Partial Private Sub OnHourlyRateAmountChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnHourlyRateAmountChanged()
+    End Sub
+    Partial Private Sub OnPay20NonTaxChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay20NonTaxChanged()
+    End Sub
+    Partial Private Sub OnPay21NonTaxVendorInsuranceChanging(ByVal value As Nullable(Of Decimal))
+    End Sub
+    Partial Private Sub OnPay21NonTaxVendorInsuranceChanged()
+    End Sub
+    Partial Private Sub OnPayCheckTypeChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnPayCheckTypeChanged()
+    End Sub
+    Partial Private Sub OnPayTitleChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnPayTitleChanged()
+    End Sub
+    Partial Private Sub OnPayAddressChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnPayAddressChanged()
+    End Sub
+    Partial Private Sub OnPayCityChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnPayCityChanged()
+    End Sub
+    Partial Private Sub OnPayStateChanging(ByVal value As String)
+    End Sub
+    Partial Private Sub OnPayStateChanged()
     End Sub
     #End Region
     
@@ -691,6 +829,374 @@ Partial Public Class PR_PayInformation
                 Me._Pay15MedicalPaid = value
                 Me.SendPropertyChanged("Pay15MedicalPaid")
                 Me.OnPay15MedicalPaidChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay00Regular", DbType:="Decimal(18,2)")>  _
+    Public Property Pay00Regular() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay00Regular
+        End Get
+        Set
+            If (Me._Pay00Regular.Equals(value) = false) Then
+                Me.OnPay00RegularChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay00Regular = value
+                Me.SendPropertyChanged("Pay00Regular")
+                Me.OnPay00RegularChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay01Overtime", DbType:="Decimal(18,2)")>  _
+    Public Property Pay01Overtime() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay01Overtime
+        End Get
+        Set
+            If (Me._Pay01Overtime.Equals(value) = false) Then
+                Me.OnPay01OvertimeChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay01Overtime = value
+                Me.SendPropertyChanged("Pay01Overtime")
+                Me.OnPay01OvertimeChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay02Vacation", DbType:="Decimal(18,2)")>  _
+    Public Property Pay02Vacation() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay02Vacation
+        End Get
+        Set
+            If (Me._Pay02Vacation.Equals(value) = false) Then
+                Me.OnPay02VacationChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay02Vacation = value
+                Me.SendPropertyChanged("Pay02Vacation")
+                Me.OnPay02VacationChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay03Sick", DbType:="Decimal(18,2)")>  _
+    Public Property Pay03Sick() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay03Sick
+        End Get
+        Set
+            If (Me._Pay03Sick.Equals(value) = false) Then
+                Me.OnPay03SickChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay03Sick = value
+                Me.SendPropertyChanged("Pay03Sick")
+                Me.OnPay03SickChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay04WorkersComp", DbType:="Decimal(18,2)")>  _
+    Public Property Pay04WorkersComp() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay04WorkersComp
+        End Get
+        Set
+            If (Me._Pay04WorkersComp.Equals(value) = false) Then
+                Me.OnPay04WorkersCompChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay04WorkersComp = value
+                Me.SendPropertyChanged("Pay04WorkersComp")
+                Me.OnPay04WorkersCompChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay05Premium", DbType:="Decimal(18,2)")>  _
+    Public Property Pay05Premium() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay05Premium
+        End Get
+        Set
+            If (Me._Pay05Premium.Equals(value) = false) Then
+                Me.OnPay05PremiumChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay05Premium = value
+                Me.SendPropertyChanged("Pay05Premium")
+                Me.OnPay05PremiumChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay06Holiday", DbType:="Decimal(18,2)")>  _
+    Public Property Pay06Holiday() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay06Holiday
+        End Get
+        Set
+            If (Me._Pay06Holiday.Equals(value) = false) Then
+                Me.OnPay06HolidayChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay06Holiday = value
+                Me.SendPropertyChanged("Pay06Holiday")
+                Me.OnPay06HolidayChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay07Misc", DbType:="Decimal(18,2)")>  _
+    Public Property Pay07Misc() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay07Misc
+        End Get
+        Set
+            If (Me._Pay07Misc.Equals(value) = false) Then
+                Me.OnPay07MiscChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay07Misc = value
+                Me.SendPropertyChanged("Pay07Misc")
+                Me.OnPay07MiscChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay08JuryDuty", DbType:="Decimal(18,2)")>  _
+    Public Property Pay08JuryDuty() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay08JuryDuty
+        End Get
+        Set
+            If (Me._Pay08JuryDuty.Equals(value) = false) Then
+                Me.OnPay08JuryDutyChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay08JuryDuty = value
+                Me.SendPropertyChanged("Pay08JuryDuty")
+                Me.OnPay08JuryDutyChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayTypeLine", DbType:="NVarChar(20)")>  _
+    Public Property PayTypeLine() As String
+        Get
+            Return Me._PayTypeLine
+        End Get
+        Set
+            If (String.Equals(Me._PayTypeLine, value) = false) Then
+                Me.OnPayTypeLineChanging(value)
+                Me.SendPropertyChanging
+                Me._PayTypeLine = value
+                Me.SendPropertyChanged("PayTypeLine")
+                Me.OnPayTypeLineChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EmployeeSubjectInfo", DbType:="NVarChar(255)")>  _
+    Public Property EmployeeSubjectInfo() As String
+        Get
+            Return Me._EmployeeSubjectInfo
+        End Get
+        Set
+            If (String.Equals(Me._EmployeeSubjectInfo, value) = false) Then
+                Me.OnEmployeeSubjectInfoChanging(value)
+                Me.SendPropertyChanging
+                Me._EmployeeSubjectInfo = value
+                Me.SendPropertyChanged("EmployeeSubjectInfo")
+                Me.OnEmployeeSubjectInfoChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EmployeeSubjectCdeNo", DbType:="NVarChar(50)")>  _
+    Public Property EmployeeSubjectCdeNo() As String
+        Get
+            Return Me._EmployeeSubjectCdeNo
+        End Get
+        Set
+            If (String.Equals(Me._EmployeeSubjectCdeNo, value) = false) Then
+                Me.OnEmployeeSubjectCdeNoChanging(value)
+                Me.SendPropertyChanging
+                Me._EmployeeSubjectCdeNo = value
+                Me.SendPropertyChanged("EmployeeSubjectCdeNo")
+                Me.OnEmployeeSubjectCdeNoChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_EmployeeSubjectID", DbType:="NVarChar(50)")>  _
+    Public Property EmployeeSubjectID() As String
+        Get
+            Return Me._EmployeeSubjectID
+        End Get
+        Set
+            If (String.Equals(Me._EmployeeSubjectID, value) = false) Then
+                Me.OnEmployeeSubjectIDChanging(value)
+                Me.SendPropertyChanging
+                Me._EmployeeSubjectID = value
+                Me.SendPropertyChanged("EmployeeSubjectID")
+                Me.OnEmployeeSubjectIDChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CheckNumber", DbType:="NVarChar(50)")>  _
+    Public Property CheckNumber() As String
+        Get
+            Return Me._CheckNumber
+        End Get
+        Set
+            If (String.Equals(Me._CheckNumber, value) = false) Then
+                Me.OnCheckNumberChanging(value)
+                Me.SendPropertyChanging
+                Me._CheckNumber = value
+                Me.SendPropertyChanged("CheckNumber")
+                Me.OnCheckNumberChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_HourlyRate", DbType:="Int")>  _
+    Public Property HourlyRate() As Nullable(Of Integer)
+        Get
+            Return Me._HourlyRate
+        End Get
+        Set
+            If (Me._HourlyRate.Equals(value) = false) Then
+                Me.OnHourlyRateChanging(value)
+                Me.SendPropertyChanging
+                Me._HourlyRate = value
+                Me.SendPropertyChanged("HourlyRate")
+                Me.OnHourlyRateChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_HourlyRateAmount", DbType:="Decimal(18,2)")>  _
+    Public Property HourlyRateAmount() As Nullable(Of Decimal)
+        Get
+            Return Me._HourlyRateAmount
+        End Get
+        Set
+            If (Me._HourlyRateAmount.Equals(value) = false) Then
+                Me.OnHourlyRateAmountChanging(value)
+                Me.SendPropertyChanging
+                Me._HourlyRateAmount = value
+                Me.SendPropertyChanged("HourlyRateAmount")
+                Me.OnHourlyRateAmountChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay20NonTax", DbType:="Decimal(18,2)")>  _
+    Public Property Pay20NonTax() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay20NonTax
+        End Get
+        Set
+            If (Me._Pay20NonTax.Equals(value) = false) Then
+                Me.OnPay20NonTaxChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay20NonTax = value
+                Me.SendPropertyChanged("Pay20NonTax")
+                Me.OnPay20NonTaxChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_Pay21NonTaxVendorInsurance", DbType:="Decimal(18,2)")>  _
+    Public Property Pay21NonTaxVendorInsurance() As Nullable(Of Decimal)
+        Get
+            Return Me._Pay21NonTaxVendorInsurance
+        End Get
+        Set
+            If (Me._Pay21NonTaxVendorInsurance.Equals(value) = false) Then
+                Me.OnPay21NonTaxVendorInsuranceChanging(value)
+                Me.SendPropertyChanging
+                Me._Pay21NonTaxVendorInsurance = value
+                Me.SendPropertyChanged("Pay21NonTaxVendorInsurance")
+                Me.OnPay21NonTaxVendorInsuranceChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayCheckType", DbType:="NVarChar(50)")>  _
+    Public Property PayCheckType() As String
+        Get
+            Return Me._PayCheckType
+        End Get
+        Set
+            If (String.Equals(Me._PayCheckType, value) = false) Then
+                Me.OnPayCheckTypeChanging(value)
+                Me.SendPropertyChanging
+                Me._PayCheckType = value
+                Me.SendPropertyChanged("PayCheckType")
+                Me.OnPayCheckTypeChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayTitle", DbType:="NVarChar(50)")>  _
+    Public Property PayTitle() As String
+        Get
+            Return Me._PayTitle
+        End Get
+        Set
+            If (String.Equals(Me._PayTitle, value) = false) Then
+                Me.OnPayTitleChanging(value)
+                Me.SendPropertyChanging
+                Me._PayTitle = value
+                Me.SendPropertyChanged("PayTitle")
+                Me.OnPayTitleChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayAddress", DbType:="NVarChar(100)")>  _
+    Public Property PayAddress() As String
+        Get
+            Return Me._PayAddress
+        End Get
+        Set
+            If (String.Equals(Me._PayAddress, value) = false) Then
+                Me.OnPayAddressChanging(value)
+                Me.SendPropertyChanging
+                Me._PayAddress = value
+                Me.SendPropertyChanged("PayAddress")
+                Me.OnPayAddressChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayCity", DbType:="NVarChar(50)")>  _
+    Public Property PayCity() As String
+        Get
+            Return Me._PayCity
+        End Get
+        Set
+            If (String.Equals(Me._PayCity, value) = false) Then
+                Me.OnPayCityChanging(value)
+                Me.SendPropertyChanging
+                Me._PayCity = value
+                Me.SendPropertyChanged("PayCity")
+                Me.OnPayCityChanged
+            End If
+        End Set
+    End Property
+
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_PayState", DbType:="NVarChar(50)")>  _
+    Public Property PayState() As String
+        Get
+            Return Me._PayState
+        End Get
+        Set
+            If (String.Equals(Me._PayState, value) = false) Then
+                Me.OnPayStateChanging(value)
+                Me.SendPropertyChanging
+                Me._PayState = value
+                Me.SendPropertyChanged("PayState")
+                Me.OnPayStateChanged
             End If
         End Set
     End Property
