@@ -23,19 +23,19 @@ Partial Module Module_Main
     ''' <summary>The names of the states with local tax, asked by the forms under several names.</summary>
     Friend Class StateLocalTaxList
         Inherits List(Of String)
-        Friend Sub New(ByVal states As IEnumerable(Of String))
+        Public Sub New(ByVal states As IEnumerable(Of String))
             MyBase.New(states)
         End Sub
-        Friend Function IsStateWithLocalTax(ByVal strState As String) As Boolean
+        Public Function IsStateWithLocalTax(ByVal strState As String) As Boolean
             Return Contains(strState)
         End Function
-        Friend Function StateName(ByVal strState As String) As Boolean
+        Public Function StateName(ByVal strState As String) As Boolean
             Return Contains(strState)
         End Function
-        Friend Overloads Function Exists(ByVal strState As String) As Boolean
+        Public Overloads Function Exists(ByVal strState As String) As Boolean
             Return Contains(strState)
         End Function
-        Default Friend Overloads ReadOnly Property Item(ByVal strState As String) As Boolean
+        Default Public Overloads ReadOnly Property Item(ByVal strState As String) As Boolean
             Get
                 Return Contains(strState)
             End Get

@@ -31,11 +31,13 @@ Module Module_PayrollDatabaseUpdate
     Friend Sub Update_W_2_Table()
         Dim strFieldList As String = "Id,W_2_FormYear,FirstName,LastName,MiddleInit,City,State,Zip,EictPayment,DefComp,StateWages,StateIncTax,StateAbbrev,StateCode,AdjStateWages,AdjStateIncTax,1Amount,2Amount,3Amount,4Amount,5Amount,6Amount,7Amount,8Amount,9Amount,10Amount,11Amount,12Amount,13Amount,14Amount,15Amount,16Amount,17Amount,18Amount,19Amount,20Amount,21Amount,AddressLine1,AddressLine2,AddressLine3,Box13,Other,CompanyAddress,CompanyCity,CompanyState,CompanyZip,Box13LocalCode,ReportTip,ReportAllocatedTip,ReportDependentCare,ReportNonDeferredComp,Box14Other1Code,Box14Other1Amount,Box14Other2Code,Box14Other2Amount,Box14Other3Code,Box14Other3Amount,Box14Other4Code,Box14Other4Amount,EmployeeID"
 
-        Dim dt_W_2 As DataTable = QueryDatabaseForTable("W_2", strFieldList)
+        ' The table's version is the number of columns it has, one row each here (none when
+        ' the table is absent); the list above names the columns of the newest version.
+        Dim dt_W_2 As DataTable = QueryDatabaseForTable("W_2", "SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'W_2'")
 
         ' The ALTER adds 11 columns, so a 49-column table becomes 60, the length of strFieldList,
         ' and a later run does not match and does not add them twice.
-        If dt_W_2.Columns.Count = 49 Then
+        If dt_W_2.Rows.Count = 49 Then
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
 
                 Gdb.ExecuteCommand("ALTER TABLE W_2 ADD ReportAllocatedTip BIT, ReportDependentCare BIT, ReportNonDeferredComp BIT, Box14Other1Code nvarchar(255), Box14Other1Amount nvarchar(255), Box14Other2Code nvarchar(255), Box14Other2Amount nvarchar(255), Box14Other3Code nvarchar(255), Box14Other3Amount nvarchar(255), Box14Other4Code nvarchar(255), Box14Other4Amount nvarchar(255)")
@@ -139,32 +141,34 @@ Module Module_PayrollDatabaseUpdate
 
     Friend Sub UpdateEmployeeTable()
         Dim strFieldsList As String = "Id,EmployeeFirstName,EmployeeLastName,EmployeeMiddleName,Title,Sex,SocSecNum,Active,Address1,Address2,City,State,Zip,Phone,EmployeeID,Reason,Birthdate,YearsWorked,MaritalStatus,Freeze,AverageDeductionMonth,AverageDeductionYear,OvertimeAdjustment,LongevityMonth,LongevityYear,LongevityOnly,LongevityMonthlyAmount,VacationPlan,SickLeavePlan,StandardHours,WorkSunHours,WorkMonHours,WorkTueHours,WorkWedHours,WorkThuHours,WorkFriHours,WorkSatHours,ResidencyCity,ResidencyState,WorkCity,WorkState,State_W_2_Code,PR_WorkerClass,EmployeeEmail,EmployeePager,EmergencyContactPerson,EmergencyContactPhone,Prefix,Suffix,ReportInGroupTermLife,sec125state,SecAlien,EicItem,OkToPay,ReportTips,UniformTips,ReportAllocatedTips,ReportDependentCare,Id_Int"
-        Dim dt_PR_EmployeePersonnel As DataTable = QueryDatabaseForTable("PR_EmployeePersonnel", strFieldsList)
+        ' The table's version is the number of columns it has, one row each here (none when
+        ' the table is absent); the list above names the columns of the newest version.
+        Dim dt_PR_EmployeePersonnel As DataTable = QueryDatabaseForTable("PR_EmployeePersonnel", "SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'PR_EmployeePersonnel'")
 
         ' Each count adds only the columns still missing. Id_Int is filled from EmployeeID only in
         ' the 71, 72 and 73 branches; the 69 branch leaves it at 0.
-        If dt_PR_EmployeePersonnel.Columns.Count = 69 Then
+        If dt_PR_EmployeePersonnel.Rows.Count = 69 Then
             'Need to add 2 columns in the table
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
                 Gdb.ExecuteCommand("ALTER TABLE PR_EmployeePersonnel ADD ReportDependentCare  BIT, Id_Int INTEGER")
                 Gdb.ExecuteCommand("UPDATE PR_EmployeePersonnel SET ReportDependentCare = '0', Id_Int ='0'")
             End Using
-        ElseIf dt_PR_EmployeePersonnel.Columns.Count = 70 Then
+        ElseIf dt_PR_EmployeePersonnel.Rows.Count = 70 Then
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
                 Gdb.ExecuteCommand("ALTER TABLE PR_EmployeePersonnel ADD Id_Int INTEGER")
             End Using
-        ElseIf dt_PR_EmployeePersonnel.Columns.Count = 71 Then
+        ElseIf dt_PR_EmployeePersonnel.Rows.Count = 71 Then
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
                 Gdb.ExecuteCommand("ALTER TABLE PR_EmployeePersonnel ADD ReportDependentCare BIT")
                 UpdateEmployeeTableWithIntegerID()
             End Using
-        ElseIf dt_PR_EmployeePersonnel.Columns.Count = 72 Then
+        ElseIf dt_PR_EmployeePersonnel.Rows.Count = 72 Then
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
                 Gdb.ExecuteCommand("ALTER TABLE PR_EmployeePersonnel ADD ReportAllocatedTips BIT")
                 Gdb.ExecuteCommand("UPDATE PR_EmployeePersonnel SET ReportAllocatedTips = '0'")
                 UpdateEmployeeTableWithIntegerID()
             End Using
-        ElseIf dt_PR_EmployeePersonnel.Columns.Count = 73 Then
+        ElseIf dt_PR_EmployeePersonnel.Rows.Count = 73 Then
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
                 Gdb.ExecuteCommand("UPDATE PR_EmployeePersonnel SET ReportAllocatedTips = 0 WHERE ReportAllocatedTips is NULL")
             End Using
@@ -219,9 +223,11 @@ Module Module_PayrollDatabaseUpdate
 
     Friend Sub UpdatePayTypeTable()
         Dim strFieldsList As String = "Id,Ty_Pay_Item_Code,Ty_Pay_Item_Description, Ty_Deduction_Type, Osha_Hours, Regular_Hours, OT_Hours, DT_Hours, Tips, ManualHours,IsAccrued,ReportInGrid,AllocateTip,OvertimeRate,Hours_Grid_Pos,DTMultiplier,PayPeriodID,TypeId,UseInPayroll"
-        Dim dt_pay_Tytpe As DataTable = QueryDatabaseForTable("PayType", strFieldsList)
+        ' The table's version is the number of columns it has, one row each here (none when
+        ' the table is absent); the list above names the columns of the newest version.
+        Dim dt_pay_Tytpe As DataTable = QueryDatabaseForTable("PayType", "SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'PayType'")
 
-        If dt_pay_Tytpe.Columns.Count = 19 Then
+        If dt_pay_Tytpe.Rows.Count = 19 Then
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
                 Gdb.ExecuteCommand("ALTER TABLE PayType ADD DTMultiplier float")
             End Using
@@ -231,9 +237,11 @@ Module Module_PayrollDatabaseUpdate
 
     Friend Sub UpdatePreTaxDeductionTable()
         Dim strFieldsList As String = "Id,Ty_DeductionCode,Ty_DeductionCodeId,Ty_Deduction_Description,Employer_Match,TaxFedWH,TaxSSWH,TaxMedWH,TaxStWH,Active,Deduct125Flag,Deduct401Flag,Deduct125Explanation,Deduct401Explanation,Box14Description,Emp_SSMedsubject,Emp_SSsubject,Emp_Statesubject,Emp_Empr_Occ_Code,Empr_SSMedsubject,Empr_SSsubject, ObjectName"
-        Dim dt_PR_DeductionCode As DataTable = QueryDatabaseForTable("PR_DeductionCode", strFieldsList)
+        ' The table's version is the number of columns it has, one row each here (none when
+        ' the table is absent); the list above names the columns of the newest version.
+        Dim dt_PR_DeductionCode As DataTable = QueryDatabaseForTable("PR_DeductionCode", "SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'PR_DeductionCode'")
 
-        If dt_PR_DeductionCode.Columns.Count = 23 Then
+        If dt_PR_DeductionCode.Rows.Count = 23 Then
             'Need to add 1 columns in the table
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
                 Gdb.ExecuteCommand("ALTER TABLE PR_DeductionCode ADD ObjectName nvarchar(255)")

@@ -42,7 +42,11 @@ Module Module_Start
         Return frm
     End Function
 
-    ''' <summary>Creates the company database from the data model when its file is absent.</summary>
+    ''' <summary>
+    ''' Creates the company database from the data model when its file is absent. A database made
+    ''' from the model already has the tables of the current version, so its system row records
+    ''' that version (g_NewVersion) and the upgrade steps of older databases do not run on it.
+    ''' </summary>
     Friend Sub CreateCompanyDatabase(ByVal strConnectionString As String)
         If String.IsNullOrEmpty(strConnectionString) Then Exit Sub
         Dim builder As New DbConnectionStringBuilder With {.ConnectionString = strConnectionString}
@@ -53,6 +57,8 @@ Module Module_Start
         If Not String.IsNullOrEmpty(strFolder) Then IO.Directory.CreateDirectory(strFolder)
         Using db As New MyDatabaseContext(strConnectionString)
             db.CreateDatabase()
+            db.Main_SystemInfo.InsertOnSubmit(New Main_SystemInfo With {.Id = 1, .AmeVersion = g_NewVersion, .CreateDate = Now})
+            db.SubmitChanges()
         End Using
     End Sub
 
