@@ -393,21 +393,21 @@ namespace WindowsApplication_AP.Presentation_Layer
 
                 if (everythingChecked)
                 {
-                    int glLedgerId = (int)grdSelectGLEntries[rowSel, GLEntriesWindowProperty.ID_LEDGER];
+                    long glLedgerId = (long)grdSelectGLEntries[rowSel, GLEntriesWindowProperty.ID_LEDGER];
 
                     for (int i = 1; i < grdSelectGLEntries.Rows.Count; i++)
                     {
-                        if ((int)grdSelectGLEntries[i, GLEntriesWindowProperty.ID_LEDGER] == glLedgerId)
+                        if ((long)grdSelectGLEntries[i, GLEntriesWindowProperty.ID_LEDGER] == glLedgerId)
                             grdSelectGLEntries[i, GLEntriesWindowProperty.SELECTED] = true;
                     }
                 }
                 else
                 {
-                    int glLedgerId = (int)grdSelectGLEntries[rowSel, GLEntriesWindowProperty.ID_LEDGER];
+                    long glLedgerId = (long)grdSelectGLEntries[rowSel, GLEntriesWindowProperty.ID_LEDGER];
 
                     for (int i = 1; i < grdSelectGLEntries.Rows.Count; i++)
                     {
-                        if ((int)grdSelectGLEntries[i, GLEntriesWindowProperty.ID_LEDGER] == glLedgerId)
+                        if ((long)grdSelectGLEntries[i, GLEntriesWindowProperty.ID_LEDGER] == glLedgerId)
                             grdSelectGLEntries[i, GLEntriesWindowProperty.SELECTED] = false;
                     }
                 }
