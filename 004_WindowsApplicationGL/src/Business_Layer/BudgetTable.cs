@@ -114,5 +114,26 @@ namespace WindowsApplication_GL.Business_Layer
                 this._id = value;
             }
         }
+
+        /// <summary>
+        /// The budget comparative report reads a budget row by kind and months: "-1" an annual
+        /// budget (no month), "-2" a monthly budget of the company, "-3" a monthly budget of a
+        /// department; From and To are its month, and budget01..budget12 its amount in that month.
+        /// </summary>
+        public string type { get { return month == 0 ? "-1" : (idDept == 0 ? "-2" : "-3"); } }
+        public int From { get { return month; } }
+        public int To { get { return month; } }
+        public decimal budget01 { get { return month == 1 ? monthlyAmount : 0; } }
+        public decimal budget02 { get { return month == 2 ? monthlyAmount : 0; } }
+        public decimal budget03 { get { return month == 3 ? monthlyAmount : 0; } }
+        public decimal budget04 { get { return month == 4 ? monthlyAmount : 0; } }
+        public decimal budget05 { get { return month == 5 ? monthlyAmount : 0; } }
+        public decimal budget06 { get { return month == 6 ? monthlyAmount : 0; } }
+        public decimal budget07 { get { return month == 7 ? monthlyAmount : 0; } }
+        public decimal budget08 { get { return month == 8 ? monthlyAmount : 0; } }
+        public decimal budget09 { get { return month == 9 ? monthlyAmount : 0; } }
+        public decimal budget10 { get { return month == 10 ? monthlyAmount : 0; } }
+        public decimal budget11 { get { return month == 11 ? monthlyAmount : 0; } }
+        public decimal budget12 { get { return month == 12 ? monthlyAmount : 0; } }
     }
 }

@@ -28,5 +28,13 @@ namespace WindowsApplication_GL.Business_Layer
             consolidateThru = 0;
             type = string.Empty;
         }
+
+        /// <summary>
+        /// The statement section ("SALESINCOME", "COSTOFSALES"...) and kind ("SUB") of a sub-group
+        /// in the comparative income statement's layout; the group table does not store them, so
+        /// they stay empty and the statement shows no sub-groups.
+        /// </summary>
+        public string activityType { get; set; } = string.Empty;
+        public string headerType { get; set; } = string.Empty;
     }
 }

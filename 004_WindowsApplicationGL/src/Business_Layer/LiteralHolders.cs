@@ -313,6 +313,14 @@ namespace WindowsApplication_GL
         public const string CheckThisOption = "PB";
     }
 
+    /// <summary>The account types of the inventory accounts in the chart of accounts.</summary>
+    enum chartOfAccounts
+    {
+        inventory = 8,
+        inventoryBegin = 9,
+        inventoryEnd = 10
+    }
+
     enum EnumProcessColumnStatus
     {
         Account = 1,
@@ -341,6 +349,7 @@ namespace WindowsApplication_GL
 
     static class ApplicationVariables
     {
+        public const int COL_IDENTRY = 0;
         public const string HEADER_TOTAL_AMOUNT = "0.00";
         public const string ACCOUNT_TYPE_CASH = "1";
     }

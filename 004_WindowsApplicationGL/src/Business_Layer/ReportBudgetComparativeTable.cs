@@ -169,5 +169,15 @@ namespace WindowsApplication_GL.Business_Layer
             // The page count stays hidden unless a caller turns it on.
             this.showPageCount = false;
         }
+
+        /// <summary>
+        /// A GL posting as the budget comparative report reads it: its kind (every posting counts
+        /// as a transaction, 1) and its net amount.
+        /// </summary>
+        public int transType { get { return 1; } }
+        public decimal amount { get { return debitAmount + creditAmount; } }
+        public decimal glBalance { get { return debitAmount + creditAmount; } }
+        /// <summary>The order the report keeps its rows in within a group: the account number.</summary>
+        public float responseLine { get { return accountNumber; } }
     }
 }

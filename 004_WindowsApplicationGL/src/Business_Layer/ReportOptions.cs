@@ -26,6 +26,29 @@ namespace WindowsApplication_GL.Business_Layer
         public int signChange { get; set; }
         public bool specialCase { get; set; }
         public bool plSortByCheckNumber { get; set; }
+        /// <summary>
+        /// The year-to-date periods of the comparative income statement, and the account type its
+        /// accounts are chosen by.
+        /// </summary>
+        public DateTime? YtdStartDate { get; set; }
+        public DateTime? priorYtdStartDate { get; set; }
+        public DateTime? priorYtdEndDate { get; set; }
+        public int accountType { get; set; }
+
+        /// <summary>The reports, in the order of their saved custom settings (reportIndex).</summary>
+        public enum ReportChoice
+        {
+            BegBalReport, YearEndNetIncomeExpenseCurrent, YearEndNetIncomeExpenseReEntry, IncomeStatement,
+            ComparativeIncomeStatement, BudgetComparativeIncomeStatement, Month12, BalanceSheet, BalanceSheetComparative,
+            CashFlowStatement, CashFlowStatementComparative, ChartOfAccounts, GLActivityReport, BankReconcilation,
+            AdjustYearEnd, VerifyAccounts, VerifyGLEntries, VerifyNetIncome, RennovikLumberCost
+        }
+
+        /// <summary>The kinds of the Vendor Activity report, as its options form names them.</summary>
+        public const string REPORT_VENDOR_ACTIVITY = "Report All AP Accounts";
+        public const string REPORT_VENDOR_ACTIVITY_BY_DEBITED = "Report Debit AP Account";
+        public const string REPORT_VENDOR_ACTIVITY_BY_CREDITED = "Report Credit AP Account";
+        public const string REPORT_VENDOR_ACTIVITY_BY_SINGLE_ACCT = "Report Selected AP Accounts";
 
         public ReportOptions()
         {

@@ -118,5 +118,14 @@ namespace WindowsApplication_GL.Business_Layer
             // Page count is hidden unless a caller turns it on.
             showPageCount = false;
         }
+
+        /// <summary>The net amount of a GL posting (debits positive, credits negative).</summary>
+        public decimal amount { get { return debitAmount + creditAmount; } }
+        public decimal balanceAmt { get { return debitAmount + creditAmount; } }
+        /// <summary>
+        /// The sub-group a row belongs to in the statement's sub-group layout; the readers leave
+        /// it 0, so rows are listed without sub-groups.
+        /// </summary>
+        public long accountGroupID { get; set; }
     }
 }

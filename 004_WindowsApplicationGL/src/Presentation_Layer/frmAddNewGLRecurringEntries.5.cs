@@ -41,7 +41,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             AlneRel ame = new AlneRel();
 
-            if (ame.checkExpirationDate(dateEditDate.Value.Year))
+            if (ame.checkExpirationDate(((DateTime)dateEditDate.Value).Year))
             {
                 MessageBox.Show("This year is not yet activated. Please go to Lock New Year for further instructions.",
                     "Activation Required", MessageBoxButtons.OK, MessageBoxIcon.Error);
@@ -61,7 +61,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             AlneRel ame = new AlneRel();
 
-            if (ame.isDateBefore(dateEditDate.Value.Year))
+            if (ame.isDateBefore(((DateTime)dateEditDate.Value).Year))
             {
                 DialogResult result = MessageBox.Show("Your inputted date is before the year's first entry.\n" +
                     "Are you sure to put this date as your entry date?", "Prompt", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk);
@@ -226,7 +226,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 string accountNumStr = cmbAccounts.Text;
 
                 if (accountNumStr != string.Empty)
-                    cmbAccountCurrentPosition = coas.FindIndex(delegate (ChartOfAccountsTable c) { return c.accountNumStr == accountNumStr; });
+                    cmbAccountCurrentPosition = coas.FindIndex(delegate (ChartOfAccountsTable c) { return c.accountNumber.ToString() == accountNumStr; });
             }
         }
 
@@ -471,7 +471,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             string accountNumStr = cmbAccounts.Text;
 
             if (accountNumStr != string.Empty)
-                cmbAccountCurrentPosition = coas.FindIndex(delegate (ChartOfAccountsTable c) { return c.accountNumStr == accountNumStr; });
+                cmbAccountCurrentPosition = coas.FindIndex(delegate (ChartOfAccountsTable c) { return c.accountNumber.ToString() == accountNumStr; });
         }
         #endregion
 

@@ -47,8 +47,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Only entries whose cleared flag is not true count as outstanding. Marking an entry
             // cleared on the deposits or checks tab removes its amount from these totals.
-            totalOutstandingDebits = bankReconcilationDebitEntries.Where(c => c.cleared != true).Sum(c => c.amount);
-            totalUnclearedCredits = bankReconcilationCreditEntries.Where(d => d.cleared != true).Sum(d => d.amount);
+            totalOutstandingDebits = bankReconcilationDebitEntries.Where(c => c.cleared != true).Sum(c => c.debitAmount);
+            totalUnclearedCredits = bankReconcilationCreditEntries.Where(d => d.cleared != true).Sum(d => -d.creditAmount);
 
             txtBankStatementBalances.Text = numToString(decimal.Parse(txtBankBalance.Text));
             txtPlusDepositsNotCleared.Text = numToString(totalOutstandingDebits);

@@ -225,7 +225,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationDebitEntries.Sort(
                             (BankRecTable x, BankRecTable y) =>
                             {
-                                return x.amount.CompareTo(y.amount);
+                                return x.debitAmount.CompareTo(y.debitAmount);
                             }
                         );
                         orderDebits = C1.Win.C1FlexGrid.SortFlags.Ascending;
@@ -237,7 +237,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationDebitEntries.Sort(
                             (BankRecTable y, BankRecTable x) =>
                             {
-                                return x.amount.CompareTo(y.amount);
+                                return x.debitAmount.CompareTo(y.debitAmount);
                             }
                         );
                         orderDebits = C1.Win.C1FlexGrid.SortFlags.Descending;
@@ -360,7 +360,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationCreditEntries.Sort(
                             (BankRecTable x, BankRecTable y) =>
                             {
-                                return x.amount.CompareTo(y.amount);
+                                return x.creditAmount.CompareTo(y.creditAmount);
                             }
                         );
                         orderCredits = C1.Win.C1FlexGrid.SortFlags.Ascending;
@@ -371,7 +371,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationCreditEntries.Sort(
                             (BankRecTable y, BankRecTable x) =>
                             {
-                                return x.amount.CompareTo(y.amount);
+                                return x.creditAmount.CompareTo(y.creditAmount);
                             }
                         );
                         orderCredits = C1.Win.C1FlexGrid.SortFlags.Descending;

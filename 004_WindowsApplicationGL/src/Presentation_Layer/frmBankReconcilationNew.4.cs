@@ -16,7 +16,7 @@ namespace WindowsApplication_GL.Presentation_Layer
     void IncludeGLCurrentEntriesHandler()
     {
       // Reconciles the ledger side (current GL totals plus manual adjustments) against the bank
-      // side, using only entries whose immutableConstantFlag is false. Shares its arithmetic and
+      // side, using only entries not cleared yet. Shares its arithmetic and
       // display with IncludeOutstandingEntries, so a change to one usually needs the same change
       // in the other.
       Decimal diff=0;
@@ -38,8 +38,8 @@ namespace WindowsApplication_GL.Presentation_Layer
       Decimal checksum;
       // Debit entries count as deposits and credit entries as checks; an empty collection sums to
       // 0.
-      deposit=bankReconcilationDebitEntries.Where(u => u.immutableConstantFlag.Equals(false)).Sum(u => u.recMasterAmount);
-      checksum=bankReconcilationCreditEntries.Where(u => u.immutableConstantFlag.Equals(false)).Sum(u => u.recMasterAmount);
+      deposit=bankReconcilationDebitEntries.Where(u => u.cleared.Equals(false)).Sum(u => u.debitAmount);
+      checksum=bankReconcilationCreditEntries.Where(u => u.cleared.Equals(false)).Sum(u => -u.creditAmount);
       txtBankStatementBalances.Text = numToString(Decimal.Parse(txtBankBalance.Text));
       txtPlusDepositsNotCleared.Text = numToString(deposit);
       txtMinusChecksNotCleared.Text = numToString(checksum);
@@ -76,7 +76,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
     /// <summary>
     /// Same reconciliation, but the checkbook side starts from the bank-derived COA balance and
-    /// totals, and the bank side uses only entries whose immutableConstantFlag is true.
+    /// totals, and the bank side uses only the entries already cleared.
     /// </summary>
     void IncludeOutstandingEntries()
     {
@@ -96,8 +96,8 @@ namespace WindowsApplication_GL.Presentation_Layer
       Decimal checksum;
       // The flag filter is the reverse of the one in IncludeGLCurrentEntriesHandler; this is what
       // separates outstanding entries from current ones.
-      deposit = bankReconcilationDebitEntries.Where(u => u.immutableConstantFlag.Equals(true)).Sum(u => u.recMasterAmount);
-      checksum = bankReconcilationCreditEntries.Where(u => u.immutableConstantFlag.Equals(true)).Sum(u => u.recMasterAmount);
+      deposit = bankReconcilationDebitEntries.Where(u => u.cleared.Equals(true)).Sum(u => u.debitAmount);
+      checksum = bankReconcilationCreditEntries.Where(u => u.cleared.Equals(true)).Sum(u => -u.creditAmount);
       txtBankStatementBalances.Text = numToString(Decimal.Parse(txtBankBalance.Text));
       txtPlusDepositsNotCleared.Text = numToString(deposit);
       txtMinusChecksNotCleared.Text = numToString(checksum);

@@ -1,13 +1,19 @@
 using System;
 using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
+using eus4fsUra60Dryv9b2;
 using WindowsApplication_GL.Business_Layer;
 
 namespace WindowsApplication_GL.Presentation_Layer
 {
     /// <summary>
     /// The fields and constructors of the bank reconciliation wizard: the controls that
-    /// InitializeComponent (frmBankReconcilationNew.5.cs) builds, and the lists the tabs work on.
+    /// InitializeComponent (frmBankReconcilationNew.5.cs) builds, the lists the tabs work on, and
+    /// the loading of the wizard's data, as the earlier version of the wizard (frmBankReconcilation)
+    /// does it.
     /// </summary>
     public partial class frmBankReconcilationNew
     {
@@ -28,6 +34,16 @@ namespace WindowsApplication_GL.Presentation_Layer
         int count = 0;
 
         string bankRecFolderName = String.Empty;
+
+        // The opening balances saved by Accept, the one of this month when it is being redone,
+        // the options the entry lists are shown with, and the outstanding entries of the month.
+        List<BankRecBegBalancesTable> bankRecBegBalances = null;
+        int indexBankRecBegBalances = -1;
+        bool updateBankRecBegBalances = false;
+        Options optionsForView = null;
+        List<BankRecTable> outstandingDepositEntries = null;
+        List<BankRecTable> outstandingCheckEntries = null;
+        string txtCOABalanceFromBankCurrent = String.Empty;
 
         private System.ComponentModel.IContainer components = null;
         private C1.Win.C1Input.C1Button btnCloseTabChecksAndChargers;
@@ -151,6 +167,218 @@ namespace WindowsApplication_GL.Presentation_Layer
             initFrmControllers();
 
             initData(options);
+        }
+    
+        private void initFrmControllers()
+        {
+            // One renderer instance is shared by both grids, so a change to it affects both.
+            var grdCREntries = new C1.Win.C1FlexGrid.GridRendererOffice2007Blue();
+            grdCREntries.Highlight = System.Drawing.Color.BlanchedAlmond;
+            grdBankReconcilationDebits.Renderer = grdCREntries;
+            grdBankReconcilationCredits.Renderer = grdCREntries;
+            // ListBox selection lets rows be toggled individually, without a contiguous range.
+            grdBankReconcilationDebits.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.ListBox;
+            grdBankReconcilationCredits.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.ListBox;
+        }
+
+        private void updateAccountsNotCleared()
+        {
+            // ToDictionary throws if the saved file holds the same idLedgerDetails twice. Entries
+            // that are not in the file keep the cleared flag they were loaded with.
+            Dictionary<long, bool> clearedDict = accountsReadFromFile.ToDictionary(x => x.idLedgerDetails, x => x.cleared);
+            foreach (var item in accountsNotCleared)
+            {
+                if (clearedDict.ContainsKey(item.idLedgerDetails))
+                {
+                    item.cleared = clearedDict[item.idLedgerDetails];
+                }
+            }
+        }
+
+        private void GLSetupEndOfYearEmpty()
+        {
+            MessageBox.Show(eSTtrkpk2xnMmkLUTv.eHJNYN113(437838), eSTtrkpk2xnMmkLUTv.eHJNYN113(437972), MessageBoxButtons.OK, MessageBoxIcon.Error);
+            frmGLSetupInformationAndOptions gLSetupInformationAndOptions = new frmGLSetupInformationAndOptions();
+            gLSetupInformationAndOptions.VisualStyle = VeltaTec.visualStyle;
+            gLSetupInformationAndOptions.ShowDialog();
+        }
+
+        private void initData(Options options)
+        {
+            // Text boxes are zeroed before any data is loaded, so a failure later in setup leaves
+            // zeros rather than blanks.
+            initAllTextBoxes(options);
+
+            glController = new GLController();
+            glController.initDataForReports();
+            glSetup = glController.populateGLSetup();
+
+            // An empty year end opens the setup dialog modally, then setup is read again so that
+            // any value just entered is used.
+            if (glSetup.businessYearEnd == String.Empty)
+            {
+                GLSetupEndOfYearEmpty();
+                glSetup = glController.populateGLSetup();
+            }
+
+            masterTableEntries = glController.populateGLMaster();
+            chartOfAccounts = glController.populateChartOfAccounts();
+
+            // The new Options object is replaced straight away; savedOptions ends up referring to
+            // the caller's options object.
+            savedOptions = new Options();
+            savedOptions = options;
+            optionsForView = options;
+
+            accountsNotCleared = new List<BankRecTable>();
+
+            accountsForCOABalances = new List<BankRecTable>();
+
+            accountsReadFromFile = new List<BankRecTable>();
+
+            accountsNotCleared = getAccountsNotCleared(options);
+            // Entries from all accounts are merged first and then sorted by transaction date, so
+            // the grids show them in date order rather than grouped by account.
+            accountsNotCleared = accountsNotCleared.OrderBy(item => item.entryDate).ToList();
+
+            // This must run after savedOptions is assigned, because getAccountsReadFromFile writes
+            // to savedOptions. It also fills options.fileInProgress, which processDataUsedByForm
+            // deletes if the user declines to resume.
+            accountsReadFromFile = getAccountsReadFromFile(options);
+
+            //here I need to check if the fiscal year is the same as the calendar year or not
+            //if it is not I have to process the starting date first
+            if (glSetup.businessYearEnd.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(437988)))//fiscal year is same as calendar year
+            {
+                // For a calendar fiscal year, the year starts on 1 January of the end date's year.
+                options.startDate = new DateTime(options.endDate.Value.Year, 1, 1);
+            }
+            else
+            {
+                // businessYearEnd is read as the number of the month that ends the year, and the
+                // year starts in the month after it. Only 1 to 11 reach the helper with a valid
+                // month; 12 would give 13, and the range check throws. For example, a year end of
+                // 6 and an end date of 15 Mar 2023 give a start month of 7, and the start date
+                // becomes 1 Jul 2022.
+                int iMonth = Int32.Parse(glSetup.businessYearEnd);
+                DateTime startOfYear = GetStartOfFinancialYear(options.endDate.Value, iMonth + 1);
+                options.startDate = startOfYear;
+            }
+            // This must follow the start-date assignment above, because the query reads
+            // options.startDate.
+            accountsForCOABalances = glController.populateBankReconcilation(options);
+
+            processDataUsedByForm(options);
+        }
+
+        /// <summary>
+        /// This returns the first day of the financial year that contains date. If date's month
+        /// comes before the start month, the year began in the previous calendar year. For example,
+        /// 10 Feb 2024 with a start month of 4 gives 1 Apr 2023.
+        /// </summary>
+        public DateTime GetStartOfFinancialYear(DateTime date, int startMonthOfFinancialYear)
+        {
+            if (startMonthOfFinancialYear < 1 || startMonthOfFinancialYear > 12)
+                throw new ArgumentException(eSTtrkpk2xnMmkLUTv.eHJNYN113(437996), eSTtrkpk2xnMmkLUTv.eHJNYN113(438048));
+
+            DateTime firstOfYear = new DateTime(date.Year, startMonthOfFinancialYear, 1);
+
+            if (date.Month < startMonthOfFinancialYear)
+            {
+                firstOfYear = firstOfYear.AddYears(-1);
+            }
+            return firstOfYear;
+        }
+
+        private void processDataUsedByForm(Options options)
+        {
+            // A non-empty list means a saved reconciliation exists for this end date and account
+            // set. Yes restores the entered amounts and cleared marks. No deletes the saved file
+            // so it is not offered again.
+            if (accountsReadFromFile.Count != 0)
+            {
+                var yesOrNo = MessageBox.Show(eSTtrkpk2xnMmkLUTv.eHJNYN113(438102) + options.endDate.Value.ToShortDateString() + eSTtrkpk2xnMmkLUTv.eHJNYN113(438234) + options.accountNumbers + eSTtrkpk2xnMmkLUTv.eHJNYN113(438280), eSTtrkpk2xnMmkLUTv.eHJNYN113(438346), MessageBoxButtons.YesNo, MessageBoxIcon.Question);
+
+                if (yesOrNo == DialogResult.Yes)
+                {
+                    // The statement amounts are stored on every saved entry, so only the first one
+                    // is read.
+                    txtChargeAmount.Text = numToString(accountsReadFromFile[0].chargeAmount);
+                    txtDepositAmount.Text = numToString(accountsReadFromFile[0].depositAmount);
+                    txtBankBalance.Text = numToString(accountsReadFromFile[0].bankBalance);
+
+                    //here we also want to go the list of deposits and checks which were check marked previously
+                    updateAccountsNotCleared();
+
+                }
+                else if (yesOrNo == DialogResult.No)
+                {
+                    File.Delete(options.fileInProgress);
+                }
+            }
+
+            // Both handlers receive the full list, and each is expected to take its own side,
+            // deposits or checks.
+            tabDepositsAndCreditsHandler(accountsNotCleared);
+            tabChecksAndChargersHandler(accountsNotCleared);
+
+            txtCOABalance.Text = numToString(setCOABalances(options));
+            txtTotalDeposit.Text = numToString(setCOATotalDeposits(options));
+            // Checks are summed as negative amounts, so the total is negated to display as a
+            // positive figure.
+            txtTotalChecks.Text = numToString((-1) * setCOATotalChecks(options));
+
+
+            //set account info; up to infoPage4
+            //date of balance 
+            DateTime dateToCheck = SetupDatePreviousToDateRequested(options.endDate.Value);
+            lblCoaBalanceDate.Text = eSTtrkpk2xnMmkLUTv.eHJNYN113(438360) + dateToCheck.ToShortDateString();
+
+            //dates of checks and deposits 
+            DateTime startOfMonthOfEndDate = new DateTime(options.startDate.Value.Year , options.endDate.Value.Month, 1);
+            lblDepAndChecksDates.Text = eSTtrkpk2xnMmkLUTv.eHJNYN113(438402) + startOfMonthOfEndDate.ToShortDateString() + eSTtrkpk2xnMmkLUTv.eHJNYN113(438446) + options.endDate.Value.ToShortDateString();
+
+            //set the initial color of the balances to green
+            lblBalancesAgree.ForeColor = System.Drawing.Color.Green;
+            lblBalancesAgree.Text = eSTtrkpk2xnMmkLUTv.eHJNYN113(438458);
+
+            // The OK and Accept buttons start disabled every time the data is loaded, including
+            // after a resume.
+            btnOkTabDepositsAndCredits.Enabled = false;
+            btnOkTabChecksAndChargers.Enabled = false;
+            btnOkTabOtherChargersAndDeposits.Enabled = false;
+            btnAcceptTabFinalPage.Enabled = false;
+        }
+
+        /// <summary>
+        /// This returns the last day of the month before dateRequested. For March it gives 29 Feb
+        /// in leap years and 28 Feb otherwise. For January, AddMonths rolls back to 31 Dec of the
+        /// previous year.
+        /// </summary>
+        private DateTime SetupDatePreviousToDateRequested(DateTime dateRequested)
+        {
+            DateTime dateToCheck = new DateTime(2022, 1, 1);
+            if (dateRequested.Month == 2)
+            {
+                dateToCheck = new DateTime(dateRequested.Year, 1, 31);
+            }
+            else if (dateRequested.Month == 3)
+            {
+                if (DateTime.IsLeapYear(dateRequested.Year))
+                {
+                    dateToCheck = new DateTime(dateRequested.Year, 2, 29);
+                }
+                else
+                {
+                    dateToCheck = new DateTime(dateRequested.Year, 2, 28);
+                }
+            }
+            else
+            {
+                DateTime tmp = dateRequested.AddMonths(-1);
+                dateToCheck = new DateTime(tmp.Year, tmp.Month, DateTime.DaysInMonth(tmp.Year, tmp.Month));
+            }
+            return dateToCheck;
         }
     }
 }

@@ -114,8 +114,6 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             if (vendors.Count > 0)
             {
-                // The vendors are written with isApplyMerging turned off.
-                vendors.ForEach(u => u.isApplyMerging = false);
                 this.glc.saveMainVendors(vendors, strCon);
             }
             this.backgroundWorker1.ReportProgress(5);
@@ -235,7 +233,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
         /// <summary>
         /// Journal ids are not shared between companies. The source journal is therefore found by
-        /// id, and the target journal is then matched on all of its descriptive fields. The method
+        /// id, and the target journal is then matched on its ID and name. The method
         /// returns 0 if either lookup fails.
         /// </summary>
         private long getIdJournal(long idJournalCS, List<JournalTable> csJournals)
@@ -244,12 +242,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (tJournal != null)
             {
                 JournalTable journalCC = this.ccJournals.Find(j =>
-                    j.journalType == tJournal.journalType &&
-                    j.journalCurrency == tJournal.journalCurrency &&
-                    j.journalDesc == tJournal.journalDesc &&
-                    j.journalID == tJournal.journalID &&
-                    j.journalSource == tJournal.journalSource &&
-                    j.manualNumbering == tJournal.manualNumbering
+                    j.journalName == tJournal.journalName &&
+                    j.journalID == tJournal.journalID
                 );
                 if (journalCC != null)
                     return journalCC.id;

@@ -103,7 +103,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 using (FileStream fs = File.Create(destFile))
                 {
-                    fs.Write(Resource1.MyDatabase, 0, Resource1.MyDatabase.Length);
+                    fs.Write(Properties.Resources.MyDatabase, 0, Properties.Resources.MyDatabase.Length);
                 }
             }
             catch
@@ -401,7 +401,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 using (FileStream fs = File.Create(destFile))
                 {
-                    fs.Write(Resource1.MyDatabase, 0, Resource1.MyDatabase.Length);
+                    fs.Write(Properties.Resources.MyDatabase, 0, Properties.Resources.MyDatabase.Length);
                 }
             }
             catch

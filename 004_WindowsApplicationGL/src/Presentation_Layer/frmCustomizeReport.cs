@@ -306,7 +306,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "IncomeStatement";
 
-                    frmReportPL frmPl = new frmReportPL(reportOptions, customReportInfo);
+                    frmReportPLNew frmPl = new frmReportPLNew(reportOptions, customReportInfo);
 
                     break;
 
@@ -314,7 +314,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "ComparativeIncomeStatement";
 
-                    frmReportPLComparative frmComparativePl = new frmReportPLComparative(reportOptions, customReportInfo);
+                    frmReportPLComparativeNew frmComparativePl = new frmReportPLComparativeNew(reportOptions, customReportInfo);
 
                     break;
 
@@ -322,7 +322,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "BudgetComparativeIncomeStatement";
 
-                    frmReportBudgetComparativeIncomeStatement frmBudgetComparativeIncomeStatement = new frmReportBudgetComparativeIncomeStatement(reportOptions, customReportInfo);
+                    frmReportBudgetComparativeIncomeStatementNew frmBudgetComparativeIncomeStatement = new frmReportBudgetComparativeIncomeStatementNew(reportOptions, customReportInfo);
 
                     break;
 

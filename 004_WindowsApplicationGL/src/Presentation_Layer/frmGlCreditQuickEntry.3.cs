@@ -284,13 +284,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<MainVendorDetailsTable> vDetail = glc.populateMainVendorDetails(id);
 
             MainVendorDetailsTable vendorDetail =
-                vDetail.Find(delegate(MainVendorDetailsTable mdt) { return mdt.mainVendors.type == "D"; });
+                vDetail.Find(delegate(MainVendorDetailsTable mdt) { return !mdt.credit; });
 
             MainDepartmentsTable dept = null;
 
             if (vendorDetail != null)
             {
-                ChartOfAccountsTable cAcct = coas.Find(delegate(ChartOfAccountsTable coa) { return coa.id == vendorDetail.idAccount; });
+                ChartOfAccountsTable cAcct = coas.Find(delegate(ChartOfAccountsTable coa) { return coa.id == vendorDetail.chartOfAccountsId; });
 
                 // If the default account id is not in coas, the row is left as it was and the
                 // caret does not move.
@@ -308,7 +308,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     if (vendorDetail.amount != decimal.Zero)
                         setTotalAmount(grdCredit);
 
-                    dept = depts.Find(delegate(MainDepartmentsTable dpt) { return dpt.id == vendorDetail.idDepartment; });
+                    dept = depts.Find(delegate(MainDepartmentsTable dpt) { return dpt.id == vendorDetail.departmentID; });
 
                     if (dept != null)
                     {

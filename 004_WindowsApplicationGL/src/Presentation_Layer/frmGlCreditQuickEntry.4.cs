@@ -393,7 +393,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 				// The cash account must match a Coaposition in coasCash exactly, and the match is
 				// case-sensitive.
 				coa = coasCash.Find(delegate(WindowsApplication_GL.Business_Layer.ChartOfAccountsTable c)
-												{return c.Coaposition == cmbCashAccountNumber.Text.ToString();});
+												{return c.accountNumber.ToString() == cmbCashAccountNumber.Text.ToString();});
 
 				if(coa == null) 
 				{

@@ -133,7 +133,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // list, so the name combo lists accounts alphabetically while the number combo keeps
             // the original order. It relies on initCmbCashAccountNumber having filled coasCash
             // first.
-            coasCash = coasCash.OrderBy(t => t.GetName("Name")).ToList();
+            coasCash = coasCash.OrderBy(t => t.accountName).ToList();
             cmbCashAccountName.DataSource = coasCash;
 
             cmbCashAccountName.Splits[0].DisplayColumns["Interest"].Visible = false;
@@ -162,7 +162,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbVendorId()
         {
             vendors = glc.populateMainVendors();
-            vendors = vendors.OrderBy(t => t.GetName("VendorID")).ToList();
+            vendors = vendors.OrderBy(t => t.vendorID).ToList();
 
             // With no vendors the combo gets no data source, column setup or width, so it keeps
             // its designer state and shows nothing.
@@ -203,7 +203,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Vendors are fetched again and sorted by name, and this list replaces the ID-sorted
             // one in the field, so after setCombos the vendors field holds the name order.
             vendors = glc.populateMainVendors();
-            vendors = vendors.OrderBy(t => t.GetName("Name")).ToList();
+            vendors = vendors.OrderBy(t => t.vendorName).ToList();
 
             // Same empty-list rule as the vendor ID combo: nothing is bound or sized.
             if (vendors.Count == 0)
@@ -268,7 +268,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Depends on initCmbAccountNumber having loaded coas; calling this first would hit a
             // null list. The empty list created just above is replaced at once by this sorted
             // copy.
-            coasAcctName = coas.OrderBy(t => t.GetName("Name")).ToList();
+            coasAcctName = coas.OrderBy(t => t.accountName).ToList();
             cmbAccountName.DataSource = coasAcctName;
 
             cmbAccountName.Splits[0].DisplayColumns["Interest"].Visible = false;

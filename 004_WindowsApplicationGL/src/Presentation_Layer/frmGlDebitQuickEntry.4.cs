@@ -94,14 +94,14 @@ namespace WindowsApplication_GL.Presentation_Layer
            List<MainVendorDetailsTable> temp = glc.populateMainVendorDetails(id);
            MainVendorDetailsTable vendorDetail = temp.Find(delegate(MainVendorDetailsTable detail)
            {
-               return detail.creditAccount == true;
+               return detail.credit == true;
            });
            MainDepartmentsTable dept = null;
            if (vendorDetail != null)
            {
                ChartOfAccountsTable coa = coas.Find(delegate(ChartOfAccountsTable coa1)
                {
-                   return coa1.id == vendorDetail.accountId;
+                   return coa1.id == vendorDetail.chartOfAccountsId;
                });
 
                // If the linked account is not in the loaded list, the row is left as it was.
@@ -120,7 +120,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                    dept = depts.Find(delegate(MainDepartmentsTable dept1)
                    {
-                       return dept1.id == vendorDetail.dept;
+                       return dept1.id == vendorDetail.departmentID;
                    });
 
 

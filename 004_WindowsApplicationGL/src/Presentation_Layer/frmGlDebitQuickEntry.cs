@@ -220,7 +220,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             vendors = glc.populateMainVendors();
             // Each vendor combo loads its own copy of the vendors and sorts it its own way, so the
             // field ends up holding the list sorted by name.
-            vendors = vendors.OrderBy(vendor => vendor.Address_Number).ToList<MainVendorTable>();
+            vendors = vendors.OrderBy(vendor => vendor.vendorName).ToList<MainVendorTable>();
 
             //It will be empty if there are no vendors
             if (vendors.Count == 0)

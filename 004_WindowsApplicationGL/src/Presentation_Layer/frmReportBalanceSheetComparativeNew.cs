@@ -13,6 +13,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 {
     public class frmReportBalanceSheetComparativeNew : Form
     {
+        /// <summary>The report's name in its options.</summary>
+        public const string REPORTNAME = "Balance Sheet Comparative";
+
         /// <summary>
         /// This is the report template folder. File names are appended to it directly, so it must
         /// end with a separator.

@@ -199,7 +199,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             return amount;
         }
         /// <summary>
-        /// Adds master balances for every account whose groupNumber equals the group's number. The
+        /// Adds master balances for every account the group's account consolidates. The
         /// year comes from the report end date.
         /// </summary>
         private decimal consolidateMasterEntries(ChartOfAccountsTable coa, List<ChartOfAccountsTable> accounts, ReportOptions options)
@@ -207,7 +207,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal amount = 0.0m;
             List<ChartOfAccountsTable> masterAccts = accounts.FindAll(delegate (ChartOfAccountsTable a)
             {
-                return a.groupNumber == coa.accountNumber;
+                return a.accountNumber > coa.accountNumber && a.accountNumber <= coa.accountConsolidateThru;
             });
             foreach (ChartOfAccountsTable mAccts in masterAccts)
             {
@@ -307,7 +307,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             return amount;
         }
         /// <summary>
-        /// Sums annual type "-1" budgets over detail accounts ("A") in the group. The year rule is
+        /// Sums annual type "-1" budgets over the accounts the group consolidates. The year rule is
         /// the same as in SetBudgetAmountsHandler.
         /// </summary>
         private decimal setBudgetAnnualTotal(ChartOfAccountsTable coa,List<ChartOfAccountsTable> accounts, int numOfMonths,
@@ -316,7 +316,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal amount = 0.0m;
             List<ChartOfAccountsTable> masterAccounts = accounts.FindAll(delegate (ChartOfAccountsTable a)
             {
-                return a.groupNumber == coa.accountNumber && a.accountType == "A";
+                return a.accountNumber > coa.accountNumber && a.accountNumber <= coa.accountConsolidateThru;
             });
             foreach (ChartOfAccountsTable acct in masterAccounts)
             {
@@ -349,7 +349,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<ChartOfAccountsTable> masterAccounts =
                 accounts.FindAll(delegate (ChartOfAccountsTable a)
                 {
-                    return a.groupNumber == coa.accountNumber && a.accountType == "A";
+                    return a.accountNumber > coa.accountNumber && a.accountNumber <= coa.accountConsolidateThru;
                 });
 
             int month = int.Parse(glSetUp.businessYearEnd);
@@ -379,7 +379,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<ChartOfAccountsTable> masterAccounts =
                 accounts.FindAll(delegate (ChartOfAccountsTable a)
                 {
-                    return a.groupNumber == coa.accountNumber && a.accountType == "A";
+                    return a.accountNumber > coa.accountNumber && a.accountNumber <= coa.accountConsolidateThru;
                 });
             if (glSetUp.yearlyBudgets)
             {
@@ -412,7 +412,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             
             List<ReportBudgetComparativeTable> entries = allAccountsData.FindAll(delegate(ReportBudgetComparativeTable b)
             {
-                return (b.transType > 0 || b.transType==-9) && b.entryDate.Month == options.startDate.Value.Month && b.entryDate.Year==options.startDate.Value.Year;
+                return (b.transType > 0 || b.transType==-9) && b.entryDate.Value.Month == options.startDate.Value.Month && b.entryDate.Value.Year==options.startDate.Value.Year;
             });
             return entries;
         }

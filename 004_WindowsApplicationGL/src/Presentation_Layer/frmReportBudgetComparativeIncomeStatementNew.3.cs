@@ -169,7 +169,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// <summary>
         /// Returns a placeholder Beginning Inventory row with every amount zero and text fields
         /// preset to "0.00". The account number comes from the first chart account with
-        /// idSpecialFlag 8, or 0 when there is none.
+        /// account type 8 (inventory), or 0 when there is none.
         /// </summary>
         private ReportBudgetComparativeTable setBeginningInventoryZeroAmt()
         {
@@ -188,7 +188,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             begInvItem.ytdAmountStr = "0.00";
             begInvItem.ytdBudgetAmountStr = "0.00";
             begInvItem.ytdBudgetVarianceAmountStr = "0.00";
-            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.idSpecialFlag == 8);
+            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.accountType == 8);
             if (invRelatedAccount != null)
                 begInvItem.accountNumber = invRelatedAccount.accountNumber;
             else
@@ -216,7 +216,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             endInvItem.ytdAmountStr = "0.00";
             endInvItem.ytdBudgetAmountStr = "0.00";
             endInvItem.ytdBudgetVarianceAmountStr = "0.00";
-            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.idSpecialFlag == 8);
+            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.accountType == 8);
             if (invRelatedAccount != null)
                 endInvItem.accountNumber = invRelatedAccount.accountNumber;
             else

@@ -21,52 +21,52 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Sales less cost of sales less operating expenses. For example, 1000 - 600 - 250
             // gives 150. An empty group sums to 0, so a section with no accounts drops out of the
             // total instead of failing.
-            totals.actualAmountStr = formatAmount((salesOrIncome.Sum(x => x.actualAmountDec))
-                - (costOfSales.Sum(x => x.actualAmountDec))
-                - (operatingExpense.Sum(x => x.actualAmountDec)));
+            totals.actualAmountStr = formatAmount((salesOrIncome.Sum(x => x.actualAmount))
+                - (costOfSales.Sum(x => x.actualAmount))
+                - (operatingExpense.Sum(x => x.actualAmount)));
 
-            totals.actualBudgetAmountStr = formatAmount((salesOrIncome.Sum(x => x.actualBudgetAmountDec))
-                - (costOfSales.Sum(x => x.actualBudgetAmountDec))
-                - (operatingExpense.Sum(x => x.actualBudgetAmountDec)));
+            totals.actualBudgetAmountStr = formatAmount((salesOrIncome.Sum(x => x.actualBudgetAmount))
+                - (costOfSales.Sum(x => x.actualBudgetAmount))
+                - (operatingExpense.Sum(x => x.actualBudgetAmount)));
 
             // The variance is found the same way as the amounts, by summing each group's variance
             // and subtracting, not by subtracting budget from actual here.
-            totals.actualBudgetVarianceAmountStr = formatAmount((salesOrIncome.Sum(x => x.actualBudgetVarianceAmountDec))
-                - (costOfSales.Sum(x => x.actualBudgetVarianceAmountDec))
-                - (operatingExpense.Sum(x => x.actualBudgetVarianceAmountDec)));
+            totals.actualBudgetVarianceAmountStr = formatAmount((salesOrIncome.Sum(x => x.actualBudgetVarianceAmount))
+                - (costOfSales.Sum(x => x.actualBudgetVarianceAmount))
+                - (operatingExpense.Sum(x => x.actualBudgetVarianceAmount)));
 
-            totals.ytdAmountStr = formatAmount((salesOrIncome.Sum(x => x.ytdAmountDec))
-                - (costOfSales.Sum(x => x.ytdAmountDec))
-                - (operatingExpense.Sum(x => x.ytdAmountDec)));
+            totals.ytdAmountStr = formatAmount((salesOrIncome.Sum(x => x.ytdAmount))
+                - (costOfSales.Sum(x => x.ytdAmount))
+                - (operatingExpense.Sum(x => x.ytdAmount)));
 
-            totals.ytdBudgetAmountStr = formatAmount((salesOrIncome.Sum(x => x.ytdBudgetAmountDec))
-                - (costOfSales.Sum(x => x.ytdBudgetAmountDec))
-                - (operatingExpense.Sum(x => x.ytdBudgetAmountDec)));
+            totals.ytdBudgetAmountStr = formatAmount((salesOrIncome.Sum(x => x.ytdBudgetAmount))
+                - (costOfSales.Sum(x => x.ytdBudgetAmount))
+                - (operatingExpense.Sum(x => x.ytdBudgetAmount)));
 
-            totals.ytdBudgetVarianceAmountStr = formatAmount((salesOrIncome.Sum(x => x.ytdBudgetVarianceAmountDec))
-                - (costOfSales.Sum(x => x.ytdBudgetVarianceAmountDec))
-                - (operatingExpense.Sum(x => x.ytdBudgetVarianceAmountDec)));
+            totals.ytdBudgetVarianceAmountStr = formatAmount((salesOrIncome.Sum(x => x.ytdBudgetVarianceAmount))
+                - (costOfSales.Sum(x => x.ytdBudgetVarianceAmount))
+                - (operatingExpense.Sum(x => x.ytdBudgetVarianceAmount)));
 
             // Percentage columns are filled only when credits are shown first. Otherwise they keep
             // whatever value a new ReportBudgetComparativeTable gives them. They are built from
             // the credit-signed amounts, not the display amounts above.
             if (glSetUp.creditFirstByDefault)
             {
-                totals.actualPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualAmountCreditDec))
-                    - (costOfSales.Sum(x => x.actualAmountCreditDec))
-                    - (operatingExpense.Sum(x => x.actualAmountCreditDec)));
+                totals.actualPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualAmount))
+                    - (costOfSales.Sum(x => x.actualAmount))
+                    - (operatingExpense.Sum(x => x.actualAmount)));
 
-                totals.actualBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualBudgetAmountCreditDec))
-                    - (costOfSales.Sum(x => x.actualBudgetAmountCreditDec))
-                    - (operatingExpense.Sum(x => x.actualBudgetAmountCreditDec)));
+                totals.actualBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualBudgetAmount))
+                    - (costOfSales.Sum(x => x.actualBudgetAmount))
+                    - (operatingExpense.Sum(x => x.actualBudgetAmount)));
 
-                totals.ytdPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdAmountCreditDec))
-                    - (costOfSales.Sum(x => x.ytdAmountCreditDec))
-                    - (operatingExpense.Sum(x => x.ytdAmountCreditDec)));
+                totals.ytdPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdAmount))
+                    - (costOfSales.Sum(x => x.ytdAmount))
+                    - (operatingExpense.Sum(x => x.ytdAmount)));
 
-                totals.ytdBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdBudgetAmountCreditDec))
-                    - (costOfSales.Sum(x => x.ytdBudgetAmountCreditDec))
-                    - (operatingExpense.Sum(x => x.ytdBudgetAmountCreditDec)));
+                totals.ytdBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdBudgetAmount))
+                    - (costOfSales.Sum(x => x.ytdBudgetAmount))
+                    - (operatingExpense.Sum(x => x.ytdBudgetAmount)));
             }
 
             return totals;

@@ -199,7 +199,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (salesOrIncome.Count > 0)
             {
-                subHeadersFound = subHeaders.FindAll(x => x.groupNumber.Equals(6));
+                subHeadersFound = subHeaders.FindAll(x => x.headerAccount >= gcoas[6].headerAccount && x.headerAccount <= gcoas[6].totalAccount);
                 if (subHeadersFound.Count > 0)
                 {
                     salesOrIncome = IncludeSubHeaderEntries(salesOrIncome, subHeadersFound);
@@ -210,7 +210,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             if (costOfSales.Count > 0)
             {
-                subHeadersFound = subHeaders.FindAll(x => x.groupNumber.Equals(7));
+                subHeadersFound = subHeaders.FindAll(x => x.headerAccount >= gcoas[7].headerAccount && x.headerAccount <= gcoas[7].totalAccount);
                 if (subHeadersFound.Count > 0)
                 {
                     costOfSales = IncludeSubHeaderEntries(costOfSales, subHeadersFound);
@@ -226,7 +226,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             if (operatingExpense.Count > 0)
             {
-                subHeadersFound = subHeaders.FindAll(x => x.groupNumber.Equals(8));
+                subHeadersFound = subHeaders.FindAll(x => x.headerAccount >= gcoas[8].headerAccount && x.headerAccount <= gcoas[8].totalAccount);
                 if (subHeadersFound.Count > 0)
                 {
                     operatingExpense = IncludeSubHeaderEntries(operatingExpense, subHeadersFound);
@@ -246,7 +246,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (otherIncome.Count > 0)
             {
-                subHeadersFound = subHeaders.FindAll(x => x.groupNumber.Equals(9));
+                subHeadersFound = subHeaders.FindAll(x => x.headerAccount >= gcoas[9].headerAccount && x.headerAccount <= gcoas[9].totalAccount);
                 if (subHeadersFound.Count > 0)
                 {
                     otherIncome = IncludeSubHeaderEntries(otherIncome, subHeadersFound);
@@ -257,7 +257,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             if (otherExpenses.Count > 0)
             {
-                subHeadersFound = subHeaders.FindAll(x => x.groupNumber.Equals(10));
+                subHeadersFound = subHeaders.FindAll(x => x.headerAccount >= gcoas[10].headerAccount && x.headerAccount <= gcoas[10].totalAccount);
                 if (subHeadersFound.Count > 0)
                 {
                     otherExpenses = IncludeSubHeaderEntries(otherExpenses, subHeadersFound);
@@ -268,7 +268,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             if (provisionForTax.Count > 0)
             {
-                subHeadersFound = subHeaders.FindAll(x => x.groupNumber.Equals(11));
+                subHeadersFound = subHeaders.FindAll(x => x.headerAccount >= gcoas[11].headerAccount && x.headerAccount <= gcoas[11].totalAccount);
                 if (subHeadersFound.Count > 0)
                 {
                     provisionForTax = IncludeSubHeaderEntries(provisionForTax, subHeadersFound);

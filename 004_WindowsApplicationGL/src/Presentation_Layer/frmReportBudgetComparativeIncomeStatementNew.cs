@@ -83,7 +83,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             gcoas = glc.populateGroupChartOfAccounts();
             // Sub-headers are the group entries whose headerUI is empty.
-            subHeaders = gcoas.FindAll(gaSubHeaders => gaSubHeaders.headerUI == "");
+            subHeaders = gcoas.FindAll(gaSubHeaders => gaSubHeaders.totalAccount > 0);
             if (subHeaders.Count != 0)
             {
                 // Each sub-header is assigned the group whose range encloses its header account.

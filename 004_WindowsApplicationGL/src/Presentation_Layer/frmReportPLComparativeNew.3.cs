@@ -215,7 +215,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // only when its displayOrder is not above the others; the ending line always
                     // stays last.
                     costOfSales.Insert(0, inventory[0]);
-                    costOfSales = costOfSales.OrderBy(c => c.displayOrder).ToList();
+                    costOfSales = costOfSales.OrderBy(c => c.accountNumber).ToList();
                     costOfSales.Add(inventory[1]);
                 }
             }
@@ -413,7 +413,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Contains matches on substrings, so one account number also picks up every account
             // whose number includes it, which is how child accounts roll into a consolidated
             // total.
-            decimal total = accountEntries.FindAll(r => r.accountNumber.Contains(coa.accountNumber)).Sum(c => c.amount);
+            decimal total = accountEntries.FindAll(r => r.accountNumber.ToString().Contains(coa.accountNumber.ToString())).Sum(c => c.amount);
 
             return total;
         }
@@ -421,7 +421,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private decimal consolidateMasterEntries(ChartOfAccountsTable coa, List<ChartOfAccountsTable> accounts, ReportOptions options)
         {
             decimal total = default(decimal);
-            List<ChartOfAccountsTable> coas = accounts.FindAll(r => r.accountNumber.Contains(coa.accountNumber));
+            List<ChartOfAccountsTable> coas = accounts.FindAll(r => r.accountNumber.ToString().Contains(coa.accountNumber.ToString()));
 
             foreach (var account in coas)
             {

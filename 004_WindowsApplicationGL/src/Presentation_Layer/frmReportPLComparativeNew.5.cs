@@ -24,31 +24,31 @@ namespace WindowsApplication_GL.Presentation_Layer
             report.accountName = "NET INCOME" + glSetUp.PLSNetOperIncome;
             report.accountType = "Income";
             report.currPeriodAmtStr = formatAmount
-                ((salesOrIncome.Sum( v => v.currPeriodAmtDbl ) -
-                costOfSales.Sum(v => v.currPeriodAmtDbl) -
-                operatingExpense.Sum(v => v.currPeriodAmtDbl)));
+                ((salesOrIncome.Sum( v => v.currPeriodAmt ) -
+                costOfSales.Sum(v => v.currPeriodAmt) -
+                operatingExpense.Sum(v => v.currPeriodAmt)));
             report.ytdAmtStr = formatAmount
-                ((salesOrIncome.Sum(v => v.ytdAmtDbl) -
-                costOfSales.Sum(v => v.ytdAmtDbl) -
-                operatingExpense.Sum(v => v.ytdAmtDbl)));
+                ((salesOrIncome.Sum(v => v.ytdAmt) -
+                costOfSales.Sum(v => v.ytdAmt) -
+                operatingExpense.Sum(v => v.ytdAmt)));
             report.priorYearCurrAmtStr = formatAmount
-                ((salesOrIncome.Sum(v => v.priorYearCurrAmtDbl) -
-                costOfSales.Sum(v => v.priorYearCurrAmtDbl) -
-                operatingExpense.Sum(v => v.priorYearCurrAmtDbl)));
+                ((salesOrIncome.Sum(v => v.priorYearCurrAmt) -
+                costOfSales.Sum(v => v.priorYearCurrAmt) -
+                operatingExpense.Sum(v => v.priorYearCurrAmt)));
             report.priorYtdAmtStr = formatAmount
-                ((salesOrIncome.Sum(v => v.priorYtdAmtDbl) -
-                costOfSales.Sum(v => v.priorYtdAmtDbl) -
-                operatingExpense.Sum(v => v.priorYtdAmtDbl)));
+                ((salesOrIncome.Sum(v => v.priorYtdAmt) -
+                costOfSales.Sum(v => v.priorYtdAmt) -
+                operatingExpense.Sum(v => v.priorYtdAmt)));
             // The difference columns are the net of each section's own differences. They are not
             // current minus prior taken from this row.
             report.currDiffAmtStr = formatAmount
-                ((salesOrIncome.Sum(v => v.currDiffAmtDbl) -
-                costOfSales.Sum(v => v.currDiffAmtDbl) -
-                operatingExpense.Sum(v => v.currDiffAmtDbl)));
+                ((salesOrIncome.Sum(v => v.currDiffAmt) -
+                costOfSales.Sum(v => v.currDiffAmt) -
+                operatingExpense.Sum(v => v.currDiffAmt)));
             report.priorYtdDiffAmtStr = formatAmount
-                ((salesOrIncome.Sum(v => v.priorYtdDiffAmtDbl) -
-                costOfSales.Sum(v => v.priorYtdDiffAmtDbl) -
-                operatingExpense.Sum(v => v.priorYtdDiffAmtDbl)));
+                ((salesOrIncome.Sum(v => v.priorYtdDiffAmt) -
+                costOfSales.Sum(v => v.priorYtdDiffAmt) -
+                operatingExpense.Sum(v => v.priorYtdDiffAmt)));
             // Percentages are only produced when credit-first is the default. In every other case
             // the PerStr fields are left null. Each percentage is formed from the same net amount
             // as its matching amount column, and the current-period difference columns get no
@@ -56,21 +56,21 @@ namespace WindowsApplication_GL.Presentation_Layer
             if(glSetUp.creditFirstByDefault)
             {
                 report.currPeriodPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.currPeriodAmtDbl) -
-                    costOfSales.Sum(v => v.currPeriodAmtDbl) -
-                    operatingExpense.Sum(v => v.currPeriodAmtDbl)));
+                    ((salesOrIncome.Sum(v => v.currPeriodAmt) -
+                    costOfSales.Sum(v => v.currPeriodAmt) -
+                    operatingExpense.Sum(v => v.currPeriodAmt)));
                 report.priorYearCurrPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.priorYearCurrAmtDbl) -
-                    costOfSales.Sum(v => v.priorYearCurrAmtDbl) -
-                    operatingExpense.Sum(v => v.priorYearCurrAmtDbl)));
+                    ((salesOrIncome.Sum(v => v.priorYearCurrAmt) -
+                    costOfSales.Sum(v => v.priorYearCurrAmt) -
+                    operatingExpense.Sum(v => v.priorYearCurrAmt)));
                 report.ytdPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.ytdAmtDbl) -
-                    costOfSales.Sum(v => v.ytdAmtDbl) -
-                    operatingExpense.Sum(v => v.ytdAmtDbl)));
+                    ((salesOrIncome.Sum(v => v.ytdAmt) -
+                    costOfSales.Sum(v => v.ytdAmt) -
+                    operatingExpense.Sum(v => v.ytdAmt)));
                 report.priorYtdPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.priorYtdAmtDbl) -
-                    costOfSales.Sum(v => v.priorYtdAmtDbl) -
-                    operatingExpense.Sum(v => v.priorYtdAmtDbl)));
+                    ((salesOrIncome.Sum(v => v.priorYtdAmt) -
+                    costOfSales.Sum(v => v.priorYtdAmt) -
+                    operatingExpense.Sum(v => v.priorYtdAmt)));
             }
 
             return report;

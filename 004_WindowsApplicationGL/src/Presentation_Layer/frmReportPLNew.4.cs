@@ -33,7 +33,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 			if (inventoryEntriesYTD != null)
 				inventoryEntryList = inventoryEntriesYTD.FindAll(delegate(ReportPLTable inventoryEntry)
 			   {
-				   return inventoryEntry.id == inventoryInfo.id;
+				   return inventoryEntry.idCOA == inventoryInfo.id;
 			   });
 			ReportPLTable currentEntry = new ReportPLTable();
 			// The opening balance from the master is used three times: as the opening line's
@@ -60,9 +60,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 						inventoryEndDate = options.endDate.Value;
 						List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
 						  {
-							  return entry.id == inventoryInfo.id && entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate;
+							  return entry.idCOA == inventoryInfo.id && entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate;
 						  });
-						currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.credit) + dbamount;
+						currentEntry.fromToAccountTotal = currentEntries.Sum(p => (-p.creditAmount)) + dbamount;
 					}
 					
 				}
@@ -71,9 +71,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 					inventoryStartDate = options.startDate.Value;
 					inventoryEndDate = options.endDate.Value;
 					List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
-					{ return entry.id == inventoryInfo.id &&
+					{ return entry.idCOA == inventoryInfo.id &&
 						entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate; });
-					currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.debit) + dbamount;
+					currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.debitAmount) + dbamount;
 
 				}
 			}
@@ -92,9 +92,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 						inventoryStartDate = options.startDate.Value;
 						inventoryEndDate = options.endDate.Value;
 						List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
-						{ return entry.id == inventoryInfo.id &&
+						{ return entry.idCOA == inventoryInfo.id &&
 							entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate; });
-						currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.credit) + dbamount;
+						currentEntry.fromToAccountTotal = currentEntries.Sum(p => (-p.creditAmount)) + dbamount;
 					}
 				}
 				else
@@ -102,9 +102,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 					inventoryStartDate = options.startDate.Value;
 					inventoryEndDate = options.endDate.Value;
 					List<ReportPLTable> currentEntries = inventoryEntriesYTD.FindAll(delegate(ReportPLTable entry)
-					{ return entry.id == inventoryInfo.id &&
+					{ return entry.idCOA == inventoryInfo.id &&
 						entry.entryDate >= inventoryStartDate && entry.entryDate <= inventoryEndDate; });
-					currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.debit) + dbamount;
+					currentEntry.fromToAccountTotal = currentEntries.Sum(p => p.debitAmount) + dbamount;
 
 				}
 				
@@ -125,14 +125,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 				entriesYTD = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
-					return entry.id == inventoryEndInfo.id &&
+					return entry.idCOA == inventoryEndInfo.id &&
 						entry.entryDate >= endingInventoryStartDate && entry.entryDate <= options.endDate;
 				});
 
 				endingInventoryStartDate = new DateTime(options.startDate.Value.Year, 1, 1);
 				entriesYTDAsOf = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
-					return entry.id == inventoryEndInfo.id &&
+					return entry.idCOA == inventoryEndInfo.id &&
 						entry.entryDate <= options.endDate;
 				});
 				
@@ -143,7 +143,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 				entriesYTD = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
-					return entry.id == inventoryEndInfo.id &&
+					return entry.idCOA == inventoryEndInfo.id &&
 						entry.entryDate >= endingInventoryStartDate && entry.entryDate <= options.endDate;
 				});
 				int endMonth = int.Parse(glSetUp.businessYearEnd);
@@ -152,7 +152,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 				endingInventoryStartDate = newStartDate;
 				entriesYTDAsOf = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{
-					return entry.id == inventoryEndInfo.id &&
+					return entry.idCOA == inventoryEndInfo.id &&
 						entry.entryDate <= options.endDate;
 				});
 			}
@@ -160,11 +160,11 @@ namespace WindowsApplication_GL.Presentation_Layer
 			// Ending inventory is the net debit balance of the ending-inventory account over the
 			// period, less the opening balance from the master. For example, debits 5000, credits
 			// 1200 and an opening of 1000 give 2800.
-			endingInventory.fromToAccountTotal = (decimal)1 * (entriesYTD.Sum(entry => entry.debit - entry.credit) - dbamount);
+			endingInventory.fromToAccountTotal = (decimal)1 * (entriesYTD.Sum(entry => entry.debitAmount - (-entry.creditAmount)) - dbamount);
 			endingInventory.fromToAccountTotalStr = formatAmount(endingInventory.fromToAccountTotal);
 			// The year-to-date figure covers every ending-inventory entry up to the end date, with
 			// no lower bound, and the same opening balance is subtracted.
-			endingInventory.ytdAccountTotal = (decimal)1 * (entriesYTDAsOf.Sum(entry => entry.debit - entry.credit) - dbamount);
+			endingInventory.ytdAccountTotal = (decimal)1 * (entriesYTDAsOf.Sum(entry => entry.debitAmount - (-entry.creditAmount)) - dbamount);
 			endingInventory.ytdAccountTotalStr = formatAmount(endingInventory.ytdAccountTotal);
 			inventoryEntries.Add(endingInventory);
 
@@ -198,9 +198,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 					// The account's own rows are removed so the balance does not appear twice next
 					// to the built opening and ending lines.
 					if (endInventory != null)
-						costOfSales.RemoveAll(entry => entry.id == endInventory.id);
+						costOfSales.RemoveAll(entry => entry.idCOA == endInventory.id);
 					if (begInventory != null)
-						costOfSales.RemoveAll(entry => entry.id == begInventory.id);
+						costOfSales.RemoveAll(entry => entry.idCOA == begInventory.id);
 
 					// The opening line is inserted before the sort, so it ends up in
 					// account-number order. The ending line is added after the sort so it is
@@ -219,7 +219,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 				ChartOfAccountsTable begInventory = glc.populateCOAbyAcctType(beginningID);
 				if (begInventory != null)
-					costOfSales.RemoveAll(entry => entry.id == begInventory.id);
+					costOfSales.RemoveAll(entry => entry.idCOA == begInventory.id);
 
 			}
 			

@@ -85,7 +85,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // OrderBy is stable, so rows with equal sortorder keep their insertion order:
                 // existing entries, then headers, then totals. This method never sets sortorder on
                 // the added rows.
-                currentGLEntries = currentGLEntries.OrderBy(p => p.sortorder).ToList();
+                currentGLEntries = currentGLEntries.OrderBy(p => p.accountNumber).ToList();
             }
             return currentGLEntries;
         }

@@ -37,7 +37,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (accountEntries[i].accountType == "Sub Heading")
                 {
-                    GLGroupChartOfAccountsTable rangeSubHeaderAccount = subHeaders.Find(x => x.subHeaderName == accountEntries[i].accountName);
+                    GLGroupChartOfAccountsTable rangeSubHeaderAccount = subHeaders.Find(x => x.headerName == accountEntries[i].accountName);
                     // Takes every entry whose account number falls inside the inclusive
                     // header-to-total range, wherever it sits in the list; if no sub-header name
                     // matches, rangeSubHeaderAccount is null and this line throws.

@@ -1,5 +1,6 @@
 using C1.Win.C1FlexGrid;
 using System;
+using WindowsApplication_GL.Business_Layer;
 using System.ComponentModel;
 using System.Data.OleDb;
 using System.Data.SqlClient;
@@ -72,8 +73,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         private bool amePath()
         {
             // Plain concatenation with no separator added, so the code is appended straight onto
-            // sPath.gFolder; an empty entry tests gFolder itself.
-            string path = sPath.gFolder + txtCompanyID.Text;
+            // the data folder; an empty entry tests the data folder itself.
+            string path = VeltaTec.dataPath + txtCompanyID.Text;
             if (!Directory.Exists(path))
             {
                 MessageBox.Show("This company with folder not exist", "System Error", MessageBoxButtons.OK, MessageBoxIcon.Error);

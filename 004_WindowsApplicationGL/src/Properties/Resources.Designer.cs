@@ -1009,5 +1009,392 @@ namespace WindowsApplication_GL.Properties {
                 return ((System.Drawing.Bitmap)(obj));
             }
         }
+            
+        /// <summary>
+        ///   Looks up a localized string similar to Cash.
+        /// </summary>
+        internal static string Cash {
+            get {
+                return ResourceManager.GetString("Cash", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Cash In Bank.
+        /// </summary>
+        internal static string CashInBank {
+            get {
+                return ResourceManager.GetString("CashInBank", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Accounts Receivable.
+        /// </summary>
+        internal static string AccountsReceivable {
+            get {
+                return ResourceManager.GetString("AccountsReceivable", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Credit Card Receivables.
+        /// </summary>
+        internal static string CreditCardReceivables {
+            get {
+                return ResourceManager.GetString("CreditCardReceivables", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Customer Credit Balances.
+        /// </summary>
+        internal static string CustomerCreditBalances {
+            get {
+                return ResourceManager.GetString("CustomerCreditBalances", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Discounts Given on Sales.
+        /// </summary>
+        internal static string DiscountsGivenonSales {
+            get {
+                return ResourceManager.GetString("DiscountsGivenonSales", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Adjustments to A/R.
+        /// </summary>
+        internal static string AdjustmentsToAR {
+            get {
+                return ResourceManager.GetString("AdjustmentsToAR", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Freight Charges Collected.
+        /// </summary>
+        internal static string FreightChargesCollected {
+            get {
+                return ResourceManager.GetString("FreightChargesCollected", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to A/R Default Sales Account.
+        /// </summary>
+        internal static string ARDefaultSalesAccount {
+            get {
+                return ResourceManager.GetString("ARDefaultSalesAccount", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Miscellaneous Income or Loss.
+        /// </summary>
+        internal static string MiscellaneousIncomeorLoss {
+            get {
+                return ResourceManager.GetString("MiscellaneousIncomeorLoss", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Accounts Payable.
+        /// </summary>
+        internal static string AccountsPayable {
+            get {
+                return ResourceManager.GetString("AccountsPayable", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Discounts Taken on Purchases.
+        /// </summary>
+        internal static string DiscountsTakenonPurchases {
+            get {
+                return ResourceManager.GetString("DiscountsTakenonPurchases", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Sales Tax Payable.
+        /// </summary>
+        internal static string SalesTaxPayable {
+            get {
+                return ResourceManager.GetString("SalesTaxPayable", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to The account is outside the range of its group..
+        /// </summary>
+        internal static string messageAccountOnBound {
+            get {
+                return ResourceManager.GetString("messageAccountOnBound", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to The account does not exist in the chart of accounts..
+        /// </summary>
+        internal static string messageTheAccount {
+            get {
+                return ResourceManager.GetString("messageTheAccount", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Please enter every reserved account..
+        /// </summary>
+        internal static string messageIncompleteRAs {
+            get {
+                return ResourceManager.GetString("messageIncompleteRAs", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to An account is used more than once..
+        /// </summary>
+        internal static string messageDuplicateAccounts {
+            get {
+                return ResourceManager.GetString("messageDuplicateAccounts", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to The reserved accounts are saved..
+        /// </summary>
+        internal static string messageRAEdited {
+            get {
+                return ResourceManager.GetString("messageRAEdited", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to The reserved accounts are not saved..
+        /// </summary>
+        internal static string messageRAnotEdited {
+            get {
+                return ResourceManager.GetString("messageRAnotEdited", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Errors were found in the database. See the log: .
+        /// </summary>
+        internal static string DatabaseErrorMessage {
+            get {
+                return ResourceManager.GetString("DatabaseErrorMessage", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to The database has no errors..
+        /// </summary>
+        internal static string DatabaseOKMessage {
+            get {
+                return ResourceManager.GetString("DatabaseOKMessage", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Do you want to repair the errors found?.
+        /// </summary>
+        internal static string DatabaseApplyFix {
+            get {
+                return ResourceManager.GetString("DatabaseApplyFix", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to \Logs\DatabaseMaintenance.txt.
+        /// </summary>
+        internal static string DatabaseLog {
+            get {
+                return ResourceManager.GetString("DatabaseLog", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to The database has no errors..
+        /// </summary>
+        internal static string DatabaseCleanMessage {
+            get {
+                return ResourceManager.GetString("DatabaseCleanMessage", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Database Maintenance.
+        /// </summary>
+        internal static string DatabaseCleanTitle {
+            get {
+                return ResourceManager.GetString("DatabaseCleanTitle", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Errors were found. Do you want to repair them?.
+        /// </summary>
+        internal static string DatabaseErrorQuestionStr {
+            get {
+                return ResourceManager.GetString("DatabaseErrorQuestionStr", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Database Maintenance.
+        /// </summary>
+        internal static string DatabaseErrorQuestionTtl {
+            get {
+                return ResourceManager.GetString("DatabaseErrorQuestionTtl", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Warnings were found. Do you want to repair them?.
+        /// </summary>
+        internal static string DatabaseWarningQuestionStr {
+            get {
+                return ResourceManager.GetString("DatabaseWarningQuestionStr", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Database Maintenance.
+        /// </summary>
+        internal static string DatabaseWarningQuestionTtl {
+            get {
+                return ResourceManager.GetString("DatabaseWarningQuestionTtl", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to Budget Comparative Income Statement.
+        /// </summary>
+        internal static string GLR31rptName_BudgetComparativeIS {
+            get {
+                return ResourceManager.GetString("GLR31rptName_BudgetComparativeIS", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to January.
+        /// </summary>
+        internal static string MonthJanuaryName {
+            get {
+                return ResourceManager.GetString("MonthJanuaryName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to February.
+        /// </summary>
+        internal static string MonthFebruaryName {
+            get {
+                return ResourceManager.GetString("MonthFebruaryName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to March.
+        /// </summary>
+        internal static string MonthMarchName {
+            get {
+                return ResourceManager.GetString("MonthMarchName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to April.
+        /// </summary>
+        internal static string MonthAprilName {
+            get {
+                return ResourceManager.GetString("MonthAprilName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to May.
+        /// </summary>
+        internal static string MonthMayName {
+            get {
+                return ResourceManager.GetString("MonthMayName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to June.
+        /// </summary>
+        internal static string MonthJuneName {
+            get {
+                return ResourceManager.GetString("MonthJuneName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to July.
+        /// </summary>
+        internal static string MonthJulyName {
+            get {
+                return ResourceManager.GetString("MonthJulyName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to August.
+        /// </summary>
+        internal static string MonthAugustName {
+            get {
+                return ResourceManager.GetString("MonthAugustName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to September.
+        /// </summary>
+        internal static string MonthSeptemberName {
+            get {
+                return ResourceManager.GetString("MonthSeptemberName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to October.
+        /// </summary>
+        internal static string MonthOctoberName {
+            get {
+                return ResourceManager.GetString("MonthOctoberName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to November.
+        /// </summary>
+        internal static string MonthNovemberName {
+            get {
+                return ResourceManager.GetString("MonthNovemberName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to December.
+        /// </summary>
+        internal static string MonthDecemberName {
+            get {
+                return ResourceManager.GetString("MonthDecemberName", resourceCulture);
+            }
+        }
+        
+        /// <summary>
+        ///   Looks up a localized string similar to January.
+        /// </summary>
+        internal static string MonthJanAfterDecMB {
+            get {
+                return ResourceManager.GetString("MonthJanAfterDecMB", resourceCulture);
+            }
+        }
     }
 }
