@@ -2,4 +2,5 @@
 public static class StringDecoder
 {
     public static string Decode(int key) => key.ToString();
+    public static string Decode(long key) => key.ToString();
 }

@@ -126,8 +126,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     // The typed text from cmbVendorId is passed to the add form, not the vendorId
                     // argument.
-                    WindowsApplication_GL.Presentation_Layer.frmAddNewMainVendor frmMainVdr =
-                        new WindowsApplication_GL.Presentation_Layer.frmAddNewMainVendor(
+                    frmAddNewMainVendor frmMainVdr =
+                        new frmAddNewMainVendor(
                             cmbVendorId.Text
                             );
                     frmMainVdr.VisualStyle =
