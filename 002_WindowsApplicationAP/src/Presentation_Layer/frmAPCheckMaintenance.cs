@@ -119,6 +119,8 @@ namespace WindowsApplication_AP.Presentation_Layer
                 // with NumberStyles.Currency, so both steps rely on the same culture.
                 grdCheck[row, "amtToPay"] = p.amtToPay.ToString("c");
                 grdCheck[row, "id"] = p.id;
+                // Not selected until the user checks it; the buttons read every row's tick as a bool.
+                grdCheck[row, "selected"] = false;
 
                 row++;
             }
