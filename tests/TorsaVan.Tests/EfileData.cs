@@ -15,8 +15,7 @@ namespace TorsaVan.Tests
     {
         public const string Year = "2025";
         private const string UserKey = @"HKEY_CURRENT_USER\Software\XpressDox\Xpress_Series";
-        private const string MachineKey = @"HKEY_LOCAL_MACHINE\SOFTWARE\XpressDox";
-        private readonly object oldDataPath, oldCustomerId;
+        private readonly object oldDataPath;
         private readonly string oldDirectory = Environment.CurrentDirectory;
         public readonly string DataPath;
 
@@ -25,9 +24,7 @@ namespace TorsaVan.Tests
             DataPath = Path.Combine(Path.GetTempPath(), "efile-tests-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(DataPath);
             oldDataPath = Registry.GetValue(UserKey, "DataPath", null);
-            oldCustomerId = Registry.GetValue(MachineKey, "CustomerID", null);
             Registry.SetValue(UserKey, "DataPath", DataPath);
-            Registry.SetValue(MachineKey, "CustomerID", "C77");
             // The 1099 transmissions are written in the current folder before they are zipped.
             Directory.CreateDirectory(Path.Combine(DataPath, "work"));
             Environment.CurrentDirectory = Path.Combine(DataPath, "work");
@@ -135,7 +132,6 @@ namespace TorsaVan.Tests
         {
             Environment.CurrentDirectory = oldDirectory;
             Restore(UserKey, "DataPath", oldDataPath);
-            Restore(MachineKey, "CustomerID", oldCustomerId);
             try { Directory.Delete(DataPath, true); } catch (IOException) { }
         }
 
@@ -144,7 +140,7 @@ namespace TorsaVan.Tests
             if (value != null)
                 Registry.SetValue(key, name, value);
             else
-                using (RegistryKey opened = (key.StartsWith("HKEY_CURRENT_USER") ? Registry.CurrentUser : Registry.LocalMachine).OpenSubKey(key.Substring(key.IndexOf('\\') + 1), true))
+                using (RegistryKey opened = Registry.CurrentUser.OpenSubKey(key.Substring(key.IndexOf('\\') + 1), true))
                     opened?.DeleteValue(name, false);
         }
     }

@@ -35,7 +35,9 @@ namespace TorsaVan.Tests
 
             Assert.Empty(errors);
             Assert.EndsWith("_CAWAGE.zip", file);
-            string xml = Unzip(file).Single(e => e.Key == "C77_1234567_CAWAGE.xml").Value;
+            string customerId = "";
+            new WinRegistry().readCustomerId(ref customerId);
+            string xml = Unzip(file).Single(e => e.Key == customerId + "_1234567_CAWAGE.xml").Value;
             Assert.Contains("<StateEin>1234567</StateEin>", xml);
             Assert.Contains("<BusinessName>Valley Payroll Services</BusinessName>", xml);
             Assert.Contains("<TaxPeriodEndDate>2025-03-31</TaxPeriodEndDate>", xml);
