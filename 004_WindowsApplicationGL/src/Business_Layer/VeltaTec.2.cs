@@ -77,8 +77,8 @@ namespace WindowsApplication_GL.Business_Layer
 
     /// <summary>
     /// dataPath and programPath must be set before the derived folders below. Each is joined
-    /// without a separator, so it needs a trailing backslash: dataPath "D:\Data\" and company "01"
-    /// give "D:\Data\01\Logs\".
+    /// without a separator, so it needs a trailing separator: dataPath "D:\Data\" and company "01"
+    /// give "D:\Data\01/Logs/". The folders are joined with '/', which Windows and Linux both read.
     /// </summary>
     public static void setPaths(
       string company_Id,
@@ -107,11 +107,11 @@ namespace WindowsApplication_GL.Business_Layer
       if (dateExpired != string.Empty)
         VeltaTec.expirationDate = new DateTime?(Convert.ToDateTime(dateExpired));
       VeltaTec.flipFlop = "Force Light Mode";
-      VeltaTec.logPath = VeltaTec.dataPath + VeltaTec.companyId + "\\Logs\\";
-      VeltaTec.glLogPath = VeltaTec.dataPath + VeltaTec.companyId + "\\Import_Entries\\";
-      VeltaTec.bankRecPath = VeltaTec.dataPath + VeltaTec.companyId + "\\BankRec\\";
-      VeltaTec.reportPath = VeltaTec.programPath + "Reports\\";
-      VeltaTec.coaTemplatePath = VeltaTec.programPath + "Templates\\";
+      VeltaTec.logPath = VeltaTec.dataPath + VeltaTec.companyId + "/Logs/";
+      VeltaTec.glLogPath = VeltaTec.dataPath + VeltaTec.companyId + "/Import_Entries/";
+      VeltaTec.bankRecPath = VeltaTec.dataPath + VeltaTec.companyId + "/BankRec/";
+      VeltaTec.reportPath = VeltaTec.programPath + "Reports/";
+      VeltaTec.coaTemplatePath = VeltaTec.programPath + "Templates/";
     }
 
     public static string getProgramPath()

@@ -424,10 +424,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             // 
             // tabFilterGL
             // 
+            this.tabFilterGL.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
             this.tabFilterGL.Controls.Add(this.c1DockingTabPage1);
             this.tabFilterGL.Location = new System.Drawing.Point(367, 26);
             this.tabFilterGL.Name = "tabFilterGL";
             this.tabFilterGL.Size = new System.Drawing.Size(282, 385);
+            this.tabFilterGL.TabAreaBorder = true;
             this.tabFilterGL.TabIndex = 152;
             this.tabFilterGL.TabStyle = C1.Win.C1Command.TabStyleEnum.Office2007;
             this.tabFilterGL.VisualStyleBase = C1.Win.C1Command.VisualStyle.Office2010Blue;
