@@ -36,6 +36,10 @@ Public Class Company
         For Each f In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
+        ' The windows' fonts are let go here, on this thread, rather than by the finalizer while a
+        ' later test draws (libgdiplus and fontconfig are not safe across threads).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Directory.Delete(Folder, True)
     End Sub
 

@@ -238,4 +238,40 @@ Public Class JobTests
         Assert.Contains("Test Company", text)
         Assert.False(File.Exists(Path.Combine(co.Folder, "C01", "1099Temp.pdf")))
     End Sub
+    <Theory>
+    <InlineData("1098", "Show_1098")>
+    <InlineData("1098-E", "Show_1098_E_26")>
+    <InlineData("1098-T", "Show_1098_T_26")>
+    <InlineData("1099-A", "Show_1099_A")>
+    <InlineData("1099-B", "Show_1099_B_26")>
+    <InlineData("1099-C", "Show_1099_C")>
+    <InlineData("1099-DIV", "Show_1099_DIV")>
+    <InlineData("1099-INT", "Show_1099_INT")>
+    <InlineData("1099-K", "Show_1099_K_26")>
+    <InlineData("1099-MISC", "Show_1099_MISC_26")>
+    <InlineData("1099-NEC", "Show_1099_NEC_26")>
+    <InlineData("1099-OID", "Show_1099_OID")>
+    <InlineData("1099-PATR", "Show_1099_PATR")>
+    <InlineData("1099-Q", "Show_1099_Q_25")>
+    <InlineData("1099-R", "Show_1099_R_26")>
+    <InlineData("1099-S", "Show_1099_S_26")>
+    <InlineData("1099-SA", "Show_1099_SA")>
+    Public Sub NewReturn_EachFormTypesEntryScreenOfTheYearSavesAReturnOfItsType(ByVal type1099 As String, ByVal show As String)
+        Utility.g_MyVendorID = co.AddVendor("V100", "Acme Consulting LLC", type1099, "1")
+        Utility.g_My1099Form = type1099
+        Utility.g_blnAddNewInformation = True
+        Dim messages As New List(Of String)
+        Company.Answering(Sub(f)
+                              Dim ok = f.GetType().GetProperty("ActOk", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase)
+                              If ok Is Nothing Then
+                                  messages.Add(f.Text)
+                                  f.Close()
+                              ElseIf Not f.IsDisposed Then
+                                  Later(f, Sub() DirectCast(ok.GetValue(f), Button).PerformClick())
+                              End If
+                          End Sub, Sub() GetType(MainForm1099).Assembly.GetType("WindowsApplication_1099.Module_1099").GetMethod(show, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing))
+        Assert.Empty(messages)
+        Assert.Equal({type1099}, co.Returns.Select(Function(r) r.Type1099).ToArray)
+    End Sub
+
 End Class
