@@ -146,8 +146,8 @@ Partial Module Module_PrintForms
                         rectf.X = x + 405
                         ' Zero or negative amounts leave the box empty. The mask pads to twelve
                         ' digits, so 1500 prints as "$000,000,001,500".
-                        If Val(file1099.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(file1099.Field2), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
+                        If ToDecimal(file1099.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(file1099.Field2), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
                         End If
                         rectf.X = x + 45
                         rectf.Y = y + 140 + (lineDist * (rowCount))
@@ -159,16 +159,16 @@ Partial Module Module_PrintForms
                             ' Tax Yr 2024 2025
                             rectf.Y = y + 145 + (lineDist * (rowCount))
                             rectf.X = x + 405
-                            If Val(file1099.Field4) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(file1099.Field4), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
+                            If ToDecimal(file1099.Field4) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(file1099.Field4), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
                             End If
                             rectf.Y = y + 170 + (lineDist * (rowCount))
                             strTemp = ""
                         Else
                             'checked for tax yr 2021, tax yr 2022 and tax yr 2023
                             rectf.X = x + 405
-                            If Val(file1099.Field4) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(file1099.Field4), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
+                            If ToDecimal(file1099.Field4) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(file1099.Field4), "$000,000,000,000"), ff, Brushes.Black, rectf, sf)
                             End If
                             rectf.Y = y + 150 + (lineDist * (rowCount))
                             strTemp = ""

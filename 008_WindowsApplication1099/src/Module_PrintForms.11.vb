@@ -121,9 +121,6 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(ht_company(3), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 305
-                            ' Val reads only leading digits, so the number must be stored without
-                            ' separators. 5551234567 prints as (555) 123-4567, and zero or empty
-                            ' prints nothing.
                             If Val("") > 0 Then
                                 C1PdfDocument1.DrawString(Format(Val(""), "(###) ###-####"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             End If
@@ -152,10 +149,10 @@ Partial Module Module_PrintForms
                             'employee fica and next is state id
                             RectangleF1.X = x + 305
                             RectangleF1.Y = y + 90 + (y_add * i)
-                            If Val(Main_1099_instance.Field2) > 0 Then
+                            If ToDecimal(Main_1099_instance.Field2) > 0 Then
                                 ' Printed with two decimals, so 1234.5 becomes 1234.50. Zero,
                                 ' empty or non-numeric values leave the box blank.
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099_instance.Field2), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099_instance.Field2), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             End If
 
                             'payer account
@@ -218,8 +215,8 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString("", PrintFont, Brushes.Black, RectangleF1, StringFormat1)
 
                             RectangleF1.X = x + 405
-                            If Val(Main_1099_instance.Field7) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099_instance.Field7), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
+                            If ToDecimal(Main_1099_instance.Field7) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099_instance.Field7), "0.00"), PrintFont, Brushes.Black, RectangleF1, StringFormat1)
                             End If
                         End If
                         ' The slot advances once per Main_1099 record found, so it must stay

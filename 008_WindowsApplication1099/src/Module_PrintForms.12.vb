@@ -177,16 +177,12 @@ Partial Module Module_PrintForms
 
                         bkplaneRect.X = x + 305
                         bkplaneRect.Y = y + 87 + row_height * i_rowNumber
-                        ' An amount is drawn only when Val gives a value above zero, so zero,
-                        ' blank, negative or non-numeric text leaves the box empty. Val reads only
-                        ' the leading number, so "1,234" yields 1. The format pattern turns 1234.5
-                        ' into "1,234.50".
-                        If Val(theobject_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field3)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field3)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 120 + row_height * i_rowNumber
                         bkplaneRect.X = x + 305
-                        If Val(theobject_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field4)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field4)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 160 + row_height * i_rowNumber
                         C1PdfDocument1.DrawString(ht_company.Item(0), ft, Brushes.Black, bkplaneRect, stringFormat)
@@ -196,21 +192,21 @@ Partial Module Module_PrintForms
                         ' page.
                         C1PdfDocument1.DrawString(oSecurityMTS.StringDecrypt(thevendor_1099.FederalID, g_MSGText), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 305
-                        If Val(theobject_1099.Field5) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field5)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field5) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field5)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.Y = y + 185 + row_height * i_rowNumber
 
-                        If Val(theobject_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field6)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field6)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 405
-                        If Val(theobject_1099.Field7) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field7)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field7) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field7)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 195 + row_height * i_rowNumber
                         C1PdfDocument1.DrawString(thevendor_1099.VendorName, ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.Y = y + 208 + row_height * i_rowNumber
                         bkplaneRect.X = x + 305
-                        If Val(theobject_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field8)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field8)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 405
-                        If Val(theobject_1099.Field9) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field9)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field9) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field9)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.Y = y + 220 + row_height * i_rowNumber
                         ' With no second address line, Address1 moves down to the Address2
@@ -230,11 +226,11 @@ Partial Module Module_PrintForms
 
                         bkplaneRect.X = x + 305
 
-                        If Val(theobject_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field10)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field10)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 405
 
-                        If Val(theobject_1099.Field11) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field11)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field11) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field11)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 268 + row_height * i_rowNumber
                         C1PdfDocument1.DrawString(thevendor_1099.Main_AddressInfo.City + ", " + thevendor_1099.Main_AddressInfo.State + " " + thevendor_1099.Main_AddressInfo.Zip, ft, Brushes.Black, bkplaneRect, stringFormat)
@@ -242,11 +238,11 @@ Partial Module Module_PrintForms
 
                         bkplaneRect.X = x + 305
 
-                        If Val(theobject_1099.Field12) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field12)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field12) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field12)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 405
 
-                        If Val(theobject_1099.Field13) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field13)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field13) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field13)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.Y = y + 303 + row_height * i_rowNumber
                         sValue = theobject_1099.Field1
@@ -261,10 +257,10 @@ Partial Module Module_PrintForms
                         ' This amount box is filled only for years after 2015.
                         If g_strYear > 2015 Then
                             bkplaneRect.X = x + 305
-                            If Val(theobject_1099.Field14) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field14)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                            If ToDecimal(theobject_1099.Field14) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field14)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         End If
                         bkplaneRect.X = x + 405
-                        If Val(theobject_1099.Field15) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field15)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field15) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field15)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.Y = y + 328 + row_height * i_rowNumber
                         sValue = theobject_1099.Field22
                         If bHave_CopyC = True Then
@@ -280,7 +276,7 @@ Partial Module Module_PrintForms
                         bkplaneRect.X = x + 410
                         C1PdfDocument1.DrawString(theobject_1099.Field17, ft, Brushes.Black, bkplaneRect, stringFormat)
                         bkplaneRect.X = x + 500
-                        If Val(theobject_1099.Field18) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field18)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field18) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field18)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 45
                         bkplaneRect.Y = y + 340 + row_height * i_rowNumber
@@ -296,7 +292,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(theobject_1099.Field21, ft, Brushes.Black, bkplaneRect, stringFormat)
 
                         bkplaneRect.X = x + 500
-                        If Val(theobject_1099.Field23) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(Val(theobject_1099.Field23)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
+                        If ToDecimal(theobject_1099.Field23) > 0 Then C1PdfDocument1.DrawString(Format(CDbl(ToDecimal(theobject_1099.Field23)), "##,###,###,##0.00"), ft, Brushes.Black, bkplaneRect, stringFormat)
 
                     End If
                     ' This counter advances after the vendor block, so every 1099 record that is

@@ -94,10 +94,10 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(strAddress2, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.Y = CInt(y + 85 + (ColIncr * i_tmp))
                         CurPdfRect.X = CInt(x + 305)
-                        ' Val turns non-numeric text into 0, so a zero, empty or non-numeric
+                        ' ToDecimal turns non-numeric text into 0, so a zero, empty or non-numeric
                         ' amount leaves the box blank. For example, 1234567.5 prints as
                         ' 1,234,567.50.
-                        If Val(Rec_1099.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field2), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If ToDecimal(Rec_1099.Field2) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(Rec_1099.Field2), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 405)
                         ' The tax year box shows g_strYear, not a value from the record.
                         C1PdfDocument1.DrawString(g_strYear, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
@@ -112,9 +112,9 @@ Partial Module Module_PrintForms
                         CurPdfRect.X = CInt(x + 195)
                         C1PdfDocument1.DrawString(RetrieveZipCode(ht_company.Item(7)), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 305)
-                        If Val(Rec_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field3), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If ToDecimal(Rec_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(Rec_1099.Field3), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 405)
-                        If Val(Rec_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field4), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If ToDecimal(Rec_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(Rec_1099.Field4), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
                         CurPdfRect.X = CInt(x + 45)
                         CurPdfRect.Y = CInt(y + 148 + (ColIncr * i_tmp))
                         C1PdfDocument1.DrawString(ht_company.Item(0), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
@@ -141,7 +141,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(strAddress2, myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
 
                         CurPdfRect.X = CInt(x + 305)
-                        If Val(Rec_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(Rec_1099.Field10), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
+                        If ToDecimal(Rec_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(Rec_1099.Field10), "##,###,##0.00"), myFont, System.Drawing.Brushes.Black, CurPdfRect, StringFormat)
 
                         CurPdfRect.Y = CInt(y + 240 + (ColIncr * i_tmp))
                         CurPdfRect.X = CInt(x + 45)

@@ -132,9 +132,9 @@ Partial Module Module_PrintForms
                         End If
 
                         rect.X = x + 305
-                        ' Val gives 0 for empty or non-numeric text, so such amounts stay blank;
+                        ' ToDecimal gives 0 for empty or non-numeric text, so such amounts stay blank;
                         ' 1234.5 prints as "1,234.50".
-                        If Val(objMain_1099.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field2), "##,##0.00"), font1, Brushes.Black, rect, fmt)
+                        If ToDecimal(objMain_1099.Field2) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(objMain_1099.Field2), "##,##0.00"), font1, Brushes.Black, rect, fmt)
 
                         'Print Filer's Name, Address and Phone
                         rect.X = x + 45
@@ -149,7 +149,7 @@ Partial Module Module_PrintForms
                         rect.X = x + 305
                         ' Unlike the other amounts, this value is drawn as stored, without number
                         ' formatting.
-                        If (Val(objMain_1099.Field3) > 0) Then C1PdfDocument1.DrawString(CType(objMain_1099.Field3, String), font1, Brushes.Black, rect, fmt)
+                        If (ToDecimal(objMain_1099.Field3) > 0) Then C1PdfDocument1.DrawString(CType(objMain_1099.Field3, String), font1, Brushes.Black, rect, fmt)
 
                         rect.Y = y + 120 + Text_Height * nn
                         C1PdfDocument1.DrawString(CType(objMain_1099.Field4, String), font1, Brushes.Black, rect, fmt)
@@ -192,7 +192,7 @@ Partial Module Module_PrintForms
                         rect.Y = y + 218 + Text_Height * nn
                         C1PdfDocument1.DrawString(CStr(objMain_Vendors.VendorID), font1, Brushes.Black, rect, fmt)
                         rect.X = x + 305
-                        If Val(objMain_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field8), "##,##0.00"), font1, Brushes.Black, rect, fmt)
+                        If ToDecimal(objMain_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(objMain_1099.Field8), "##,##0.00"), font1, Brushes.Black, rect, fmt)
 
                     End If
                     ' The slot is used up even when no vendor record was found, leaving that

@@ -187,15 +187,15 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(MainSecurityLibrary.StringDecrypt(cfl_vendor.FederalID, Module_MSG.g_MSGText), f10, Brushes.Black, rect101, my_format)
 
                         rect101.X = x + 305
-                        ' Non-numeric or empty ids give Val = 0 and print nothing. "123456789"
+                        ' Non-numeric or empty ids give ToDecimal = 0 and print nothing. "123456789"
                         ' prints as "12-3456789".
-                        If Val(obj.Field1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field1), "00-0000000"), f10, Brushes.Black, rect101, my_format)
+                        If ToDecimal(obj.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field1), "00-0000000"), f10, Brushes.Black, rect101, my_format)
                         End If
 
                         rect101.X = x + 405
-                        If Val(obj.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field2), "00-0000000"), f10, Brushes.Black, rect101, my_format)
+                        If ToDecimal(obj.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field2), "00-0000000"), f10, Brushes.Black, rect101, my_format)
                         End If
 
                         ' add the recipients name
@@ -207,9 +207,9 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(obj.Field3, f10, Brushes.Black, rect101, my_format)
 
                         rect101.X = x + 405
-                        If Val(obj.Field4) > 0 Then
+                        If ToDecimal(obj.Field4) > 0 Then
                             ' "5551234567" prints as "(555)1234567".
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field4), "(000)0000000"), f10, Brushes.Black, rect101, my_format)
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field4), "(000)0000000"), f10, Brushes.Black, rect101, my_format)
                         End If
 
                         If bMoveRight Then

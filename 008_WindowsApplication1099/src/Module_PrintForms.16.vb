@@ -197,11 +197,7 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 102 + (m_y_dif * m_counter)
 
                             m_rect.X = x + 305
-                            ' An amount is drawn only when Val gives a value above zero, so empty,
-                            ' zero and negative values leave the box blank. Val reads only the
-                            ' leading numeric part of the text. The format adds grouping and two
-                            ' decimals, so 1234.5 prints as "1,234.50".
-                            If Val(row1_Main_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field3), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field3) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field3), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 45
                             m_rect.Y = y + 110 + (m_y_dif * m_counter)
@@ -209,10 +205,10 @@ Partial Module Module_PrintForms
 
                             m_rect.Y = y + 132 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field4), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field4) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field4), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field5), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field5) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field5), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
                             m_rect.Y = y + 145 + (m_y_dif * m_counter)
@@ -237,18 +233,18 @@ Partial Module Module_PrintForms
 
 
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field6), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field6), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field7) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field7), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field7) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field7), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 185 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field8), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field8) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field8), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field9), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field9) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field9), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
                             m_rect.X = x + 45
@@ -258,17 +254,17 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 210 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field10), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field10) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field10), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field11), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field11) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field11), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 233 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.Field12) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field12), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field12) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field12), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field13) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field13), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field13) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field13), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 225 + (m_y_dif * m_counter)
                             ' When there is no second address line, Address1 moves down into the
@@ -288,10 +284,10 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 257 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.Field14) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field14), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field14) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field14), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field15) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field15), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field15) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field15), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 45
                             m_rect.Y = y + 268 + (m_y_dif * m_counter)
@@ -299,10 +295,10 @@ Partial Module Module_PrintForms
                             m_rect.Y = y + 280 + (m_y_dif * m_counter)
                             m_rect.X = x + 305
 
-                            If Val(row1_Main_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field6), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field6) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field6), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field16) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field16), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field16) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field16), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
 
                             m_rect.Y = y + 294 + (m_y_dif * m_counter)
@@ -314,10 +310,10 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(row1_Main_1099.Field18, db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 305
-                            If Val(row1_Main_1099.Field19) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field19), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field19) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field19), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.X = x + 405
-                            If Val(row1_Main_1099.Field20) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field20), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                            If ToDecimal(row1_Main_1099.Field20) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field20), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                             m_rect.Y = y + 335 + (m_y_dif * m_counter)
                             m_rect.X = x + 45
@@ -332,24 +328,24 @@ Partial Module Module_PrintForms
                                 m_rect.Y = y + 335 + (m_y_dif * m_counter)
                                 m_rect.X = x + 305
 
-                                If Val(row1_Main_1099.Field21) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field21), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If ToDecimal(row1_Main_1099.Field21) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field21), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 405
-                                If Val(row1_Main_1099.Field22) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field22), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If ToDecimal(row1_Main_1099.Field22) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field22), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 45 + 460
-                                If Val(row1_Main_1099.Field23) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field23), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If ToDecimal(row1_Main_1099.Field23) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field23), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.Y = y + 350 + (m_y_dif * m_counter)
                                 m_rect.X = x + 305
 
-                                If Val(row1_Main_1099.Field24) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field24), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If ToDecimal(row1_Main_1099.Field24) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field24), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 405
-                                If Val(row1_Main_1099.Field29) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field29), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If ToDecimal(row1_Main_1099.Field29) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field29), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
 
                                 m_rect.X = x + 45 + 460
-                                If Val(row1_Main_1099.Field30) > 0 Then C1PdfDocument1.DrawString(Format(Val(row1_Main_1099.Field30), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
+                                If ToDecimal(row1_Main_1099.Field30) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(row1_Main_1099.Field30), "##,##0.00"), db_font, Brushes.Black, m_rect, m_formatStringCenter)
                             Else
                                 m_rect.Y = y + 328 + (m_y_dif * m_counter)
                                 m_rect.X = x + 305

@@ -169,11 +169,8 @@ Partial Module Module_PrintForms
 
                         'Amount Withheld for Federal tax
                         r.X = x + 305
-                        If Val(m1099.Field3) > 0 Then
-                            ' Val turns non-numeric text into 0, which leaves the box empty.
-                            ' "#000.00" pads to three whole digits: 5 prints as 005.00 and 1234.5
-                            ' as 1234.50.
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field3), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field3), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'CompanyState
@@ -186,8 +183,8 @@ Partial Module Module_PrintForms
 
                         r.Y = y + 105 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field4), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field4), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 395
                         C1PdfDocument1.DrawString(m1099.Field5, myFont, Brushes.Black, r, fmt)
@@ -245,14 +242,14 @@ Partial Module Module_PrintForms
                         'Payer State No
                         r.Y = y + 185 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Field9) > 0 Then
+                        If ToDecimal(m1099.Field9) > 0 Then
                             ' "#000" pads to three digits, so 7 prints as 007.
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field9), "#000"), myFont, Brushes.Black, r, fmt)
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field9), "#000"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.X = x + 405
-                        If Val(m1099.Field10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field10), "#000"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field10), "#000"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'Recipient's Name
@@ -271,33 +268,33 @@ Partial Module Module_PrintForms
                         'Rent
                         r.Y = y + 210 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field11), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field11), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.X = x + 405
-                        If Val(m1099.Field12) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field12), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field12) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field12), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.Y = y + 233 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field13), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field13), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 405
-                        If Val(m1099.Field14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field14), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field14), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         r.Y = y + 257 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Field15) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field15), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field15), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 405
-                        If Val(m1099.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field16), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field16), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'Recipient's City
@@ -314,22 +311,22 @@ Partial Module Module_PrintForms
 
                         r.Y = y + 280 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Field17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field17), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field17), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         'Fishing BoatProceeds
                         r.X = x + 405
-                        If Val(m1099.Field18) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field18), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field18), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.Y = y + 305 + (RowHeight * iCounter)
                         r.X = x + 305
-                        If Val(m1099.Field19) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field19), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field19), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
                         r.X = x + 405
-                        If Val(m1099.Field20) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m1099.Field20), "#000.00"), myFont, Brushes.Black, r, fmt)
+                        If ToDecimal(m1099.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field20), "#000.00"), myFont, Brushes.Black, r, fmt)
                         End If
 
                         'Account Number
@@ -354,42 +351,42 @@ Partial Module Module_PrintForms
 
                             r.Y = y + 335 + (RowHeight * iCounter)
                             r.X = x + 305
-                            If Val(m1099.Field22) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Field22), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If ToDecimal(m1099.Field22) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field22), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
                             'Direct Sales
                             r.X = x + 405
-                            If Val(m1099.Field23) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Field23), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If ToDecimal(m1099.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field23), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             ' The third column sits at x + 505, to the right of the x + 405
                             ' column.
                             r.X = x + 45 + 460
-                            If Val(m1099.Field24) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Field24), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If ToDecimal(m1099.Field24) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field24), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.Y = y + 350 + (RowHeight * iCounter)
                             r.X = x + 305
-                            If Val(m1099.Field29) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Field29), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If ToDecimal(m1099.Field29) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field29), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.X = x + 405
-                            If Val(m1099.Field30) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Field30), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If ToDecimal(m1099.Field30) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field30), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.X = x + 45 + 460
-                            If Val(m1099.Field31) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Field31), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If ToDecimal(m1099.Field31) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field31), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
                         Else
                             r.Y = y + 328 + (RowHeight * iCounter)
                             r.X = x + 305
-                            If Val(m1099.Field32) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(m1099.Field32), "#000.00"), myFont, Brushes.Black, r, fmt)
+                            If ToDecimal(m1099.Field32) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(m1099.Field32), "#000.00"), myFont, Brushes.Black, r, fmt)
                             End If
 
                             r.X = x + 405

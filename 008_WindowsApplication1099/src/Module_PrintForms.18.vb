@@ -197,11 +197,11 @@ Partial Module Module_PrintForms
 
                     pagerec.Y = y + 158 + ypos * printrow
                     pagerec.X = x + 305
-                    ' Amounts are printed only when Val gives more than zero, so zero, negative or
+                    ' Amounts are printed only when ToDecimal gives more than zero, so zero, negative or
                     ' non-numeric text leaves the box blank. Format gives two decimals, e.g.
                     ' 1234.5 prints as "1234.50".
-                    If Val(data1099.Field2) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Field2), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If ToDecimal(data1099.Field2) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(data1099.Field2), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.X = x + 395
@@ -216,8 +216,8 @@ Partial Module Module_PrintForms
 
                     pagerec.Y = y + 195 + ypos * printrow
                     pagerec.X = x + 305
-                    If Val(data1099.Field4) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Field4), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If ToDecimal(data1099.Field4) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(data1099.Field4), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     RetrieveRoomFromAddressLine(Room1, Room2, vendor.Main_AddressInfo.Address1, vendor.Main_AddressInfo.Address2)
@@ -246,31 +246,31 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(RetrieveZipCode(vendor.Main_AddressInfo.Zip), fnt, Brushes.Black, pagerec, sf1)
 
                     pagerec.X = x + 305
-                    If Val(data1099.Field3) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Field3), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If ToDecimal(data1099.Field3) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(data1099.Field3), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.Y = y + 300 + ypos * printrow
                     pagerec.X = x + 305
-                    If Val(data1099.Field5) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Field5), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If ToDecimal(data1099.Field5) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(data1099.Field5), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.Y = y + 328 + ypos * printrow
                     pagerec.X = x + 305
-                    If Val(data1099.Field8) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Field8), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If ToDecimal(data1099.Field8) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(data1099.Field8), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     pagerec.X = x + 405
-                    If Val(data1099.Field6) > 0 Then
+                    If ToDecimal(data1099.Field6) > 0 Then
                         C1PdfDocument1.DrawString(data1099.Field6, fnt, Brushes.Black, pagerec, sf1)
                     End If
 
 
                     pagerec.X = x + 505
-                    If Val(data1099.Field7) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Field7), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If ToDecimal(data1099.Field7) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(data1099.Field7), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                     ' Without a background the State sits at y+328 and is always drawn. With a
@@ -307,8 +307,8 @@ Partial Module Module_PrintForms
                     End If
 
                     pagerec.X = x + 505
-                    If Val(data1099.Field10) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(data1099.Field10), "0.00"), fnt, Brushes.Black, pagerec, sf1)
+                    If ToDecimal(data1099.Field10) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(data1099.Field10), "0.00"), fnt, Brushes.Black, pagerec, sf1)
                     End If
 
                 End If

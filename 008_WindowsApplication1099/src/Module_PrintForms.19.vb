@@ -221,16 +221,16 @@ Partial Module Module_PrintForms
 
                         If g_strYear > 2024 Then
                             MyRect.Y = (y + 161) + (vert_offset * en)
-                            If Val(oRecord_1099.Field4) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field4), eHJNYN113(27164)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If ToDecimal(oRecord_1099.Field4) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field4), eHJNYN113(27164)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                         End If
 
 
                         MyRect.X = x + 305
                         MyRect.Y = (y + 181) + (vert_offset * en)
-                        If Val(oRecord_1099.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field5), eHJNYN113(27202)), myFont, Brushes.Black, MyRect, stringFormat)
+                        If ToDecimal(oRecord_1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field5), eHJNYN113(27202)), myFont, Brushes.Black, MyRect, stringFormat)
                         End If
 
                         MyRect.X = x + 45
@@ -240,24 +240,24 @@ Partial Module Module_PrintForms
                         If g_My1099Copy = eHJNYN113(27222) Then
                             MyRect.Y = (y + 210) + (vert_offset * en)
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Field6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field6), eHJNYN113(27292)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If ToDecimal(oRecord_1099.Field6) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field6), eHJNYN113(27292)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
-                            If Val(oRecord_1099.Field7) > 0 Then
+                            If ToDecimal(oRecord_1099.Field7) > 0 Then
                                 C1PdfDocument1.DrawString(oRecord_1099.Field8, myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 505
-                            If Val(oRecord_1099.Field9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field9), eHJNYN113(27362)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If ToDecimal(oRecord_1099.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field9), eHJNYN113(27362)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.Y = (y + 220) + (vert_offset * en)
                             MyRect.X = x + 250
                             myText = ""
                             C1PdfDocument1.DrawString(myText, myFont, Brushes.Black, MyRect, stringFormat)
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Field10) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field10), eHJNYN113(27442)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If ToDecimal(oRecord_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field10), eHJNYN113(27442)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
                             If Val("") > 0 Then
@@ -270,16 +270,16 @@ Partial Module Module_PrintForms
                         Else
                             MyRect.Y = (y + 210) + (vert_offset * en)
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Field6) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field6), eHJNYN113(27554)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If ToDecimal(oRecord_1099.Field6) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field6), eHJNYN113(27554)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
-                            If Val(oRecord_1099.Field7) > 0 Then
+                            If ToDecimal(oRecord_1099.Field7) > 0 Then
                                 C1PdfDocument1.DrawString("", myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 505
-                            If Val(oRecord_1099.Field9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field9), eHJNYN113(27624)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If ToDecimal(oRecord_1099.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field9), eHJNYN113(27624)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
 
                             MyRect.Y = (y + 220) + (vert_offset * en)
@@ -290,8 +290,8 @@ Partial Module Module_PrintForms
                             End If
 
                             MyRect.X = x + 305
-                            If Val(oRecord_1099.Field10) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(oRecord_1099.Field10), eHJNYN113(27704)), myFont, Brushes.Black, MyRect, stringFormat)
+                            If ToDecimal(oRecord_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(oRecord_1099.Field10), eHJNYN113(27704)), myFont, Brushes.Black, MyRect, stringFormat)
                             End If
                             MyRect.X = x + 405
                             If Val("") > 0 Then

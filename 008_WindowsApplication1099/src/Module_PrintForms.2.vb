@@ -122,10 +122,10 @@ Partial Module Module_PrintForms
 
                         rect.X = x + 305
                         ' An amount is drawn only when it is above zero, so zero, negative and
-                        ' non-numeric values (Val gives 0) leave the box blank. "0,000.00" turns
+                        ' non-numeric values (ToDecimal gives 0) leave the box blank. "0,000.00" turns
                         ' 1234.5 into "1,234.50".
-                        If Val(obj.Field2) > 0 Then
-                            strTemp = Format(Val(obj.Field2), "0,000.00")
+                        If ToDecimal(obj.Field2) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field2), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         ' The payer's address lines are split into the two parts drawn at x + 45
@@ -145,8 +145,8 @@ Partial Module Module_PrintForms
                             rect.Y = y + 85 + yDistance * intCounter
                             rect.X = x + 305
                         End If
-                        If Val(obj.Field3) > 0 Then
-                            strTemp = Format(Val(obj.Field3), "0,000.00")
+                        If ToDecimal(obj.Field3) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field3), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         rect.X = x + 405
@@ -168,13 +168,13 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(CStr(ht_company.Item(7))), f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.X = x + 305
-                        If Val(obj.Field4) > 0 Then
-                            strTemp = Format(Val(obj.Field4), "0,000.00")
+                        If ToDecimal(obj.Field4) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field4), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         rect.X = x + 405
-                        If Val(obj.Field5) > 0 Then
-                            strTemp = Format(Val(obj.Field5), "0,000.00")
+                        If ToDecimal(obj.Field5) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field5), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         '*****************1099 Vendor information**************
@@ -189,14 +189,14 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(securityManager.StringDecrypt(obj2.FederalID, g_MSGText), f12, Brushes.Black, rect, printPDFFormat)
                         rect.Y = y + 155 + yDistance * intCounter
                         rect.X = x + 305
-                        If Val(obj.Field6) > 0 Then
-                            strTemp = Format(Val(obj.Field6), "0,000.00")
+                        If ToDecimal(obj.Field6) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field6), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.Field7) > 0 Then
-                            strTemp = Format(Val(obj.Field7), "0,000.00")
+                        If ToDecimal(obj.Field7) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field7), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -216,8 +216,8 @@ Partial Module Module_PrintForms
                         '********************
                         rect.Y = y + 190 + yDistance * intCounter
                         rect.X = x + 405
-                        If Val(obj.Field9) > 0 Then
-                            strTemp = Format(Val(obj.Field9), "0,000.00")
+                        If ToDecimal(obj.Field9) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field9), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -232,14 +232,14 @@ Partial Module Module_PrintForms
 
                         rect.Y = y + 220 + yDistance * intCounter
                         rect.X = x + 305
-                        If Val(obj.Field10) > 0 Then
-                            strTemp = Format(Val(obj.Field10), "0,000.00")
+                        If ToDecimal(obj.Field10) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field10), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.Field11) > 0 Then
-                            strTemp = Format(Val(obj.Field11), "0,000.00")
+                        If ToDecimal(obj.Field11) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field11), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -247,14 +247,14 @@ Partial Module Module_PrintForms
                         rect.X = x + 45
                         C1PdfDocument1.DrawString(obj2.Main_AddressInfo.City, f12, Brushes.Black, rect, printPDFFormat)
                         rect.X = x + 305
-                        If Val(obj.Field12) > 0 Then
-                            strTemp = Format(Val(obj.Field12), "0,000.00")
+                        If ToDecimal(obj.Field12) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field12), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.Field13) > 0 Then
-                            strTemp = Format(Val(obj.Field13), "0,000.00")
+                        If ToDecimal(obj.Field13) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field13), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -265,8 +265,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(obj2.Main_AddressInfo.Zip), f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.X = x + 305
-                        If Val(obj.Field23) > 0 Then
-                            strTemp = Format(Val(obj.Field23), "0,000.00")
+                        If ToDecimal(obj.Field23) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field23), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
                         rect.X = x + 390
@@ -277,14 +277,14 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(CStr(obj.Field15), f12, Brushes.Black, rect, printPDFFormat)
                         rect.Y = y + 301 + yDistance * intCounter
                         rect.X = x + 305
-                        If Val(obj.Field24) > 0 Then
-                            strTemp = Format(Val(obj.Field24), "0,000.00")
+                        If ToDecimal(obj.Field24) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field24), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
                         rect.X = x + 405
-                        If Val(obj.Field25) > 0 Then
-                            strTemp = Format(Val(obj.Field25), "0,000.00")
+                        If ToDecimal(obj.Field25) > 0 Then
+                            strTemp = Format(ToDecimal(obj.Field25), "0,000.00")
                             C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                         End If
 
@@ -294,8 +294,8 @@ Partial Module Module_PrintForms
                         If fPrintPaperA Then
                             rect.Y = y + 333 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.Field16) > 0 Then
-                                strTemp = Format(Val(obj.Field16), "0,000.00")
+                            If ToDecimal(obj.Field16) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field16), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
@@ -303,16 +303,16 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(CStr(obj.Field17), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.Field18) > 0 Then
-                                strTemp = Format(Val(obj.Field18), "0,000.00")
+                            If ToDecimal(obj.Field18) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field18), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
 
                             rect.Y = y + 348 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.Field19) > 0 Then
-                                strTemp = Format(Val(obj.Field19), "0,000.00")
+                            If ToDecimal(obj.Field19) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field19), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
@@ -320,15 +320,15 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(CStr(obj.Field20), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.Field21) > 0 Then
-                                strTemp = Format(Val(obj.Field21), "0,000.00")
+                            If ToDecimal(obj.Field21) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field21), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
                         Else
                             rect.Y = y + 326 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.Field17) > 0 Then
-                                strTemp = Format(Val(obj.Field17), "0,000.00")
+                            If ToDecimal(obj.Field17) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field17), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
@@ -336,15 +336,15 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(CStr(obj.Field20), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.Field21) > 0 Then
-                                strTemp = Format(Val(obj.Field21), "0,000.00")
+                            If ToDecimal(obj.Field21) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field21), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
                             rect.Y = y + 340 + yDistance * intCounter
                             rect.X = x + 305
-                            If Val(obj.Field19) > 0 Then
-                                strTemp = Format(Val(obj.Field19), "0,000.00")
+                            If ToDecimal(obj.Field19) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field19), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
 
@@ -352,8 +352,8 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(CStr(obj.Field20), f12, Brushes.Black, rect, printPDFFormat)
 
                             rect.X = x + 45 + 460
-                            If Val(obj.Field21) > 0 Then
-                                strTemp = Format(Val(obj.Field21), "0,000.00")
+                            If ToDecimal(obj.Field21) > 0 Then
+                                strTemp = Format(ToDecimal(obj.Field21), "0,000.00")
                                 C1PdfDocument1.DrawString(strTemp, f12, Brushes.Black, rect, printPDFFormat)
                             End If
                         End If

@@ -72,14 +72,14 @@ Partial Module Module_PrintForms
                     ' These boxes are filled only for years before 2025.
                     If (Utility.g_strYear < 2025) Then
                         currentRectangle1.X = x + 305
-                        ' Val gives 0 for empty or non-numeric text, so only positive amounts are
+                        ' ToDecimal gives 0 for empty or non-numeric text, so only positive amounts are
                         ' drawn; zero and negative boxes stay blank. The format adds grouping and
                         ' two decimals: 1234.5 prints as "1,234.50", and 0.5 prints as ".50"
                         ' because every integer place is optional.
-                        If (Val(item.Field2) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field2), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                        If (ToDecimal(item.Field2) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field2), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     End If
                     currentRectangle1.X = x + 405
-                    If (Val(item.Field3) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field3), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field3) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field3), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     ' Forms are placed one per page, so nCount is always 0 while a form is drawn.
                     ' Lines using nCount land on the upper copy and lines using (nStep) * 1 land
@@ -87,19 +87,19 @@ Partial Module Module_PrintForms
                     ' upper copy and 326 + 396 = 722 on the lower copy.
                     currentRectangle1.Y = y + 326 + (nStep) * nCount
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field4) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field4), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field4) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field4), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
                     C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460
-                    If (Val(item.Field5) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field5), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field5) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field5), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 338 + (nStep) * nCount
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field6) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field6), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field6) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field6), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
                     C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460
-                    If (Val(item.Field7) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field7), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field7) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field7), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 305 + (nStep) * nCount
                     currentRectangle1.X = x + 45 + 205
@@ -130,7 +130,7 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(ht_company.Item(1), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field9) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field9), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field9) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field9), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 55 + (nStep) * 1
@@ -148,14 +148,14 @@ Partial Module Module_PrintForms
                     ' 400.
                     C1PdfDocument1.DrawString(Utility.g_strYear.ToString, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field10) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field10), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field10) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field10), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 110 + (nStep) * 1
                     C1PdfDocument1.DrawString(ht_company.Item(8), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field11) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field11), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field11) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field11), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    If (Val(item.Field12) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field12), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field12) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field12), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 158 + (nStep) * 1
@@ -175,10 +175,10 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(objSecurity.StringDecrypt(itemVendor.FederalID, g_MSGText), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field13) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field13), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field13) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field13), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 405
-                    If (Val(item.Field14) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field14), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field14) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field14), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 45
                     currentRectangle1.Y = y + 193 + (nStep) * 1
@@ -188,13 +188,13 @@ Partial Module Module_PrintForms
                     strMemo = item.Field22
                     C1PdfDocument1.DrawString(strMemo, RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    If (Val(item.Field15) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field15), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field15) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field15), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 225 + (nStep) * 1
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field16) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field16), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field16) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field16), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
-                    If (Val(item.Field17) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field17), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field17) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field17), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     ' With no Address2, Address1 goes on the lower row at y + 235 + 396. Otherwise
                     ' Address1 stays on the row set for the amounts above (y + 225 + 396) and
@@ -215,30 +215,30 @@ Partial Module Module_PrintForms
                     C1PdfDocument1.DrawString(itemVendor.Main_AddressInfo.City + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(28750) + itemVendor.Main_AddressInfo.State + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(28758) + itemVendor.Main_AddressInfo.Zip, RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field18) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field18), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field18) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field18), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.X = x + 405
-                    If (Val(item.Field19) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field19), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field19) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field19), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 301 + (nStep) * 1
                     If (Utility.g_strYear < 2025) Then
                         currentRectangle1.X = x + 305
-                        If (Val(item.Field20) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field20), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                        If (ToDecimal(item.Field20) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field20), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     End If
                     currentRectangle1.X = x + 405
-                    If (Val(item.Field21) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field21), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field21) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field21), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 326 + (nStep) * 1
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field23) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field23), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field23) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field23), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
                     C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460
-                    If (Val(item.Field24) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field24), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field24) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field24), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
 
                     currentRectangle1.Y = y + 338 + (nStep) * 1
                     currentRectangle1.X = x + 305
-                    If (Val(item.Field25) > 0) Then C1PdfDocument1.DrawString(Format(Val(item.Field25), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
+                    If (ToDecimal(item.Field25) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(item.Field25), "###,###,###.00"), RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 405
                     C1PdfDocument1.DrawString("", RFont12, Brushes.Black, currentRectangle1, sf)
                     currentRectangle1.X = x + 45 + 460

@@ -86,11 +86,11 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company.Item(1), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        ' An amount is printed only when Val gives more than zero, so zero,
+                        ' An amount is printed only when ToDecimal gives more than zero, so zero,
                         ' negative or non-numeric values leave the box blank. Format "0.00" turns
                         ' 1234.5 into "1234.50", with no thousands separator.
-                        If Val(obj.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 55 + gap * i
@@ -112,8 +112,8 @@ Partial Module Module_PrintForms
 
                         ' Amount 2 reuses the Y of the payer city line above.
                         rectTitle.X = x + 305
-                        If Val(obj.Field3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 110 + gap * i
@@ -121,12 +121,12 @@ Partial Module Module_PrintForms
 
                         ' Amounts 3 and 4 reuse the Y of item 8.
                         rectTitle.X = x + 305
-                        If Val(obj.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -148,12 +148,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objDAL.StringDecrypt(objVendor.FederalID, g_MSGText), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -165,18 +165,18 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 405
-                        If Val(obj.Field9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 225 + gap * i
                         rectTitle.X = x + 305
-                        If Val(obj.Field10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         ' When there is no second address line, Address1 goes to y + 235.
                         ' Otherwise Address1 is drawn at the Y still set for the box 8 and 9 row
@@ -197,12 +197,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.Main_AddressInfo.City + ", " + objVendor.Main_AddressInfo.State + " " + objVendor.Main_AddressInfo.Zip, normFont, Brushes.Black, rectTitle, fmt)
                         ' Amounts 10 and 11 share the Y of the vendor city line.
                         rectTitle.X = x + 305
-                        If Val(obj.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 301 + gap * i
@@ -210,19 +210,19 @@ Partial Module Module_PrintForms
                         ' on the 2025 layout.
                         If Utility.g_strYear < 2025 Then
                             rectTitle.X = x + 305
-                            If Val(obj.Field15) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(obj.Field15), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                            If ToDecimal(obj.Field15) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field15), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                             End If
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 326 + gap * i
                         rectTitle.X = x + 305
-                        If Val(obj.Field17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         ' The state number is text and is drawn as stored, without the
                         ' greater-than-zero check used for the amounts.
@@ -232,14 +232,14 @@ Partial Module Module_PrintForms
                         ' x + 505 is a third amount column, to the right of the 305 and 405
                         ' columns.
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.Field19) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 338 + gap * i
                         rectTitle.X = x + 305
-                        If Val(obj.Field20) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field20), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field20), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
                         ' State tax withheld is also drawn as stored text, with no numeric check
@@ -247,8 +247,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(obj.Field21, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.Field23) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field23), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field23), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         ' This row (y + 305) lies between the 301 and 326 rows, in the x + 250
@@ -287,8 +287,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company.Item(1), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field2), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 55 + gap * 1
@@ -308,20 +308,20 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(Utility.g_strYear.ToString, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.Field3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field3), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 45
                         rectTitle.Y = y + 110 + gap * 1
                         C1PdfDocument1.DrawString(ht_company.Item(8), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field4), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field5), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -338,12 +338,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objDAL.StringDecrypt(objVendor.FederalID, g_MSGText), normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field6), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field7), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.X = x + 45
@@ -356,19 +356,19 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(strText, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 405
-                        If Val(obj.Field9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field9), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
 
                         rectTitle.Y = y + 225 + gap * 1
                         rectTitle.X = x + 305
-                        If Val(obj.Field10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field10), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field11), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         ' The same Address1 placement rule as on the upper copy applies.
                         If objVendor.Main_AddressInfo.Address2.Length = 0 Then
@@ -388,50 +388,50 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(objVendor.Main_AddressInfo.City + ", " + objVendor.Main_AddressInfo.State + " " + objVendor.Main_AddressInfo.Zip, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 305
-                        If Val(obj.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field13), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field14), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 301 + gap * 1
                         If Utility.g_strYear < 2025 Then
                             rectTitle.X = x + 305
-                            If Val(obj.Field15) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(obj.Field15), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                            If ToDecimal(obj.Field15) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field15), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                             End If
                         End If
                         rectTitle.X = x + 405
-                        If Val(obj.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field16), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 326 + gap * 1
                         rectTitle.X = x + 305
-                        If Val(obj.Field17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field17), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
                         C1PdfDocument1.DrawString(obj.Field18, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.Field19) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field19), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 338 + gap * 1
                         rectTitle.X = x + 305
-                        If Val(obj.Field20) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field20), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field20), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
                         rectTitle.X = x + 405
                         C1PdfDocument1.DrawString(obj.Field21, normFont, Brushes.Black, rectTitle, fmt)
 
                         rectTitle.X = x + 45 + 460
-                        If Val(obj.Field23) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(obj.Field23), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
+                        If ToDecimal(obj.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field23), "0.00"), normFont, Brushes.Black, rectTitle, fmt)
                         End If
 
                         rectTitle.Y = y + 305 + gap * 1

@@ -187,10 +187,8 @@ Partial Module Module_PrintForms
                             rc.X = x + 305
                             If g_strYear > 2024 Then
                                 rc.Y = y + 161 + iSpace * cnt
-                                ' Val reads only the leading numeric part of the text, so
-                                ' non-numeric text counts as 0 and is skipped.
-                                If Val(Main_1099.Field3) > 0 Then
-                                    C1PdfDocument1.DrawString(Format(Val(Main_1099.Field3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                If ToDecimal(Main_1099.Field3) > 0 Then
+                                    C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                                 End If
                             End If
                             rc.X = x + 305
@@ -204,16 +202,16 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(Main_Vendors.Main_AddressInfo.City + ", " + Main_Vendors.Main_AddressInfo.State + "  " + Main_Vendors.Main_AddressInfo.Zip, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.Y = y + 210 + iSpace * cnt
                             rc.X = x + 305
-                            If Val(Main_1099.Field5) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field5), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field5) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field5), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            If Val(Main_1099.Field6) > 0 Then
+                            If ToDecimal(Main_1099.Field6) > 0 Then
                                 C1PdfDocument1.DrawString(CStr(Main_1099.Field6), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.Field7) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field7), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field7) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field7), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.Y = y + 220 + iSpace * cnt
                             rc.X = x + 250
@@ -223,16 +221,16 @@ Partial Module Module_PrintForms
                             End If
 
                             rc.X = x + 305
-                            If Val(Main_1099.Field8) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field8), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field8) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field8), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            If Val(Main_1099.Field9) > 0 Then
+                            If ToDecimal(Main_1099.Field9) > 0 Then
                                 C1PdfDocument1.DrawString(CStr(Main_1099.Field9), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.Field10) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field10), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field10), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 45
                             rc.Y = y + 220 + iSpace * cnt
@@ -314,8 +312,8 @@ Partial Module Module_PrintForms
                             rc.X = x + 305
                             If g_strYear > 2024 Then
                                 rc.Y = y + 161 + iSpace * 1
-                                If Val(Main_1099.Field3) > 0 Then
-                                    C1PdfDocument1.DrawString(Format(Val(Main_1099.Field3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                                If ToDecimal(Main_1099.Field3) > 0 Then
+                                    C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field3), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                                 End If
                             End If
                             rc.X = x + 305
@@ -329,16 +327,16 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(Main_Vendors.Main_AddressInfo.City + ", " + Main_Vendors.Main_AddressInfo.State + "  " + Main_Vendors.Main_AddressInfo.Zip, c1ft_Times12, Brushes.Black, rc, sF)
                             rc.Y = y + 210 + iSpace * 1
                             rc.X = x + 305
-                            If Val(Main_1099.Field5) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field5), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field5) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field5), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            If Val(Main_1099.Field6) > 0 Then
+                            If ToDecimal(Main_1099.Field6) > 0 Then
                                 C1PdfDocument1.DrawString(CStr(Main_1099.Field6), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.Field7) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field7), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field7) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field7), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.Y = y + 220 + iSpace * 1
                             rc.X = x + 250
@@ -348,16 +346,16 @@ Partial Module Module_PrintForms
                             End If
 
                             rc.X = x + 305
-                            If Val(Main_1099.Field8) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field8), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field8) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field8), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 405
-                            If Val(Main_1099.Field9) > 0 Then
+                            If ToDecimal(Main_1099.Field9) > 0 Then
                                 C1PdfDocument1.DrawString(CStr(Main_1099.Field9), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 505
-                            If Val(Main_1099.Field10) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(Main_1099.Field10), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
+                            If ToDecimal(Main_1099.Field10) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(Main_1099.Field10), "###,###,###,###,###.00"), c1ft_Times12, Brushes.Black, rc, sF)
                             End If
                             rc.X = x + 45
                             rc.Y = y + 220 + iSpace * 1

@@ -117,10 +117,10 @@ Partial Module Module_PrintForms
 
                         'Payer Fed Tax Withheld 
                         ResultRect.X = x + 305
-                        ' Amounts are printed only when positive. Val turns non-numeric text into
+                        ' Amounts are printed only when positive. ToDecimal turns non-numeric text into
                         ' 0, so such text leaves the box blank. Example: 1234.5 prints as
                         ' "1234.50".
-                        If Val(fData.Field2) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field2), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                        If ToDecimal(fData.Field2) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field2), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                         ResultRect.X = x + 45
                         ResultRect.Y = y + 160 + (ResultRowHeight * ROWindColumnsPerPage)
@@ -138,7 +138,7 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(data.Main_AddressInfo.Address1, normalFont, Brushes.Black, ResultRect, stringFormat)
 
                         ResultRect.X = x + 305
-                        If Val(fData.Field3) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field3), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                        If ToDecimal(fData.Field3) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field3), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                         ResultRect.X = x + 45
                         ResultRect.Y = y + 235 + (ResultRowHeight * ROWindColumnsPerPage)
@@ -164,20 +164,20 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(tempStr, normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.X = x + 305
-                            If Val(fData.Field4) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field4), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field4) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field4), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.X = x + 405
-                            If Val(fData.Field5) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field5) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 505
-                            If Val(fData.Field6) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field6), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field6) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field6), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.Y = y + 350 + (ResultRowHeight * ROWindColumnsPerPage)
                             ResultRect.X = x + 305
-                            If Val(fData.Field7) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field7), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field7) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field7), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 405
-                            If Val(fData.Field8) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field8), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field8) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field8), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 505
-                            If Val(fData.Field9) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field9), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field9) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field9), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                         Else
                             ResultRect.Y = y + 328 + (ResultRowHeight * ROWindColumnsPerPage)
                             ResultRect.X = x + 45 + 208
@@ -187,11 +187,11 @@ Partial Module Module_PrintForms
                             If UseHeader Then C1PdfDocument1.DrawString(tempStr, normalFont, Brushes.Black, ResultRect, stringFormat)
 
                             ResultRect.X = x + 305
-                            If Val(fData.Field4) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field4), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field4) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field4), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 405
-                            If Val(fData.Field5) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field5) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field5), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.X = x + 505
-                            If Val(fData.Field6) > 0.0 Then C1PdfDocument1.DrawString(Format(Val(fData.Field6), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
+                            If ToDecimal(fData.Field6) > 0.0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fData.Field6), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)
                             ResultRect.Y = y + 342 + (ResultRowHeight * ROWindColumnsPerPage)
                             ResultRect.X = x + 305
                             If Val("") > 0.0 Then C1PdfDocument1.DrawString(Format(Val(""), "0.00"), normalFont, Brushes.Black, ResultRect, stringFormat)

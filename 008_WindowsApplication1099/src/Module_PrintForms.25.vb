@@ -143,7 +143,7 @@ Partial Module Module_PrintForms
 
                         Rec.X = CInt(x + 305)
                         Rec.Y = CInt(y + 52 + (PrintRowSpacing * offSet))
-                        ' Val yields 0 for blank or non-numeric text, so empty, zero and negative
+                        ' ToDecimal yields 0 for blank or non-numeric text, so empty, zero and negative
                         ' amounts leave the box empty; the same rule holds for every amount below.
                         If Val(mainRecord.Corrected) > 0 Then
                             C1PdfDocument1.DrawString(Format(Val(mainRecord.Corrected), ""), textFont, Brushes.Black, Rec, sf)
@@ -173,31 +173,31 @@ Partial Module Module_PrintForms
 
                         Rec.X = CInt(x + 305)
                         Rec.Y = CInt(y + 87 + (PrintRowSpacing * offSet))
-                        If Val(mainRecord.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field2), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field2), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 112 + (PrintRowSpacing * offSet))
 
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field3), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field3), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field4) > 0 Then
+                        If ToDecimal(mainRecord.Field4) > 0 Then
 
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field4), ""), textFont, Brushes.Black, Rec, sf)
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field4), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 136 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field5), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field5), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field6), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field6), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 45)
                         Rec.Y = CInt(y + 160 + (PrintRowSpacing * offSet))
@@ -208,21 +208,21 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(clsSecurity.StringDecrypt(vendorName.FederalID, g_MSGText), textFont, Brushes.Black, Rec, sf)
 
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field7), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field7), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field8) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field8), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field8) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field8), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 185 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field9), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field9), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field10), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field10), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.X = CInt(x + 45)
@@ -232,12 +232,12 @@ Partial Module Module_PrintForms
 
                         Rec.Y = CInt(y + 208 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field11), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field11), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field12) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field12), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field12) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field12), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 220 + (PrintRowSpacing * offSet))
 
@@ -259,11 +259,11 @@ Partial Module Module_PrintForms
 
                         Rec.Y = CInt(y + 245 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field13), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field13), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field14) > 0.0 Then
+                        If ToDecimal(mainRecord.Field14) > 0.0 Then
                             C1PdfDocument1.DrawString(mainRecord.Field14, textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 45)
@@ -273,12 +273,12 @@ Partial Module Module_PrintForms
                             vendorName.Main_AddressInfo.State + " " +
                             vendorName.Main_AddressInfo.Zip, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field15) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field15), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field15) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field15), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field16) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field16), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field16) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field16), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.Y = CInt(y + 303 + (PrintRowSpacing * offSet))
@@ -288,13 +288,13 @@ Partial Module Module_PrintForms
                         HtmlTextLeft = mainRecord.Field23
                         C1PdfDocument1.DrawString(HtmlTextLeft, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 305)
-                        If Val(mainRecord.Field17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field17), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field17), ""), textFont, Brushes.Black, Rec, sf)
                         End If
 
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field18) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field18), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field18), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 325 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 285)
@@ -304,8 +304,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(mainRecord.Field20, textFont, Brushes.Black, Rec, sf)
 
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field21) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field21), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field21) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field21), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                         Rec.Y = CInt(y + 328 + (PrintRowSpacing * offSet))
                         Rec.X = CInt(x + 251)
@@ -322,8 +322,8 @@ Partial Module Module_PrintForms
                         Rec.X = CInt(x + 320)
                         C1PdfDocument1.DrawString(mainRecord.Field24, textFont, Brushes.Black, Rec, sf)
                         Rec.X = CInt(x + 405)
-                        If Val(mainRecord.Field25) > 0.0 Then
-                            C1PdfDocument1.DrawString(Format(Val(mainRecord.Field25), ""), textFont, Brushes.Black, Rec, sf)
+                        If ToDecimal(mainRecord.Field25) > 0.0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(mainRecord.Field25), ""), textFont, Brushes.Black, Rec, sf)
                         End If
                     End If
                     ' offSet advances once per form, moving the next one down by PrintRowSpacing

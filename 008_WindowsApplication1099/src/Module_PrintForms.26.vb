@@ -132,9 +132,9 @@ Partial Module Module_PrintForms
 
                             g_rect.X = x + 305
                             g_rect.Y = y + 52 + row_height * g_intrust_id
-                            ' An amount is drawn only when Val gives a number above zero. Zero,
+                            ' An amount is drawn only when ToDecimal gives a number above zero. Zero,
                             ' negative, blank or non-numeric values leave the box empty.
-                            If Val(obj.Field1) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field1), Fonts.GetString(35110)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field1) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field1), Fonts.GetString(35110)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 45
                             g_rect.Y = y + 55 + row_height * g_intrust_id
@@ -154,7 +154,7 @@ Partial Module Module_PrintForms
 
                             g_rect.X = x + 305
                             g_rect.Y = y + 110 + row_height * g_intrust_id
-                            If Val(obj.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field2), Fonts.GetString(35162)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field2) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field2), Fonts.GetString(35162)), g_font1, Brushes.Black, g_rect, style)
                             ' Only tax years after 2018 get a year mark. After 2023 the full year
                             ' goes at x + 405. For 2019 to 2023 only the last two digits go there,
                             ' in the small font, except for one copy. For example, Mid of 2022
@@ -176,10 +176,10 @@ Partial Module Module_PrintForms
                             g_rect.Y = y + 133 + row_height * g_intrust_id
 
                             g_rect.X = x + 305
-                            If Val(obj.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field3), Fonts.GetString(35238)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field3) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field3), Fonts.GetString(35238)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 405
-                            If Val(obj.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field4), Fonts.GetString(35276)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field4) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field4), Fonts.GetString(35276)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 45
                             g_rect.Y = y + 160 + row_height * g_intrust_id
@@ -190,17 +190,17 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(main_sec2.StringDecrypt(v_obj.FederalID, g_MSGText), g_font1, Brushes.Black, g_rect, style)
                             g_rect.X = x + 305
                             g_rect.Y = y + 168 + row_height * g_intrust_id
-                            If Val(obj.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field5), Fonts.GetString(35314)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field5) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field5), Fonts.GetString(35314)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 405
-                            If Val(obj.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field6), Fonts.GetString(35352)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field6) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field6), Fonts.GetString(35352)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 45
                             g_rect.Y = y + 193 + row_height * g_intrust_id
                             C1PdfDocument1.DrawString(v_obj.VendorName, g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 305
-                            ' These three values are drawn as raw strings without the Val check,
+                            ' These three values are drawn as raw strings without the ToDecimal check,
                             ' so they print even when empty or zero.
                             C1PdfDocument1.DrawString(CStr(obj.Field7), g_font1, Brushes.Black, g_rect, style)
 
@@ -228,28 +228,28 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(v_obj.Main_AddressInfo.City & Fonts.GetString(35406) & v_obj.Main_AddressInfo.State & Fonts.GetString(35414) & v_obj.Main_AddressInfo.Zip, g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 305
-                            If Val(obj.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field10), Fonts.GetString(35456)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field10) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field10), Fonts.GetString(35456)), g_font1, Brushes.Black, g_rect, style)
                             If g_strYear > 2016 Then
                                 g_rect.X = x + 405
-                                If Val(obj.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field8), Fonts.GetString(35498)), g_font1, Brushes.Black, g_rect, style)
+                                If ToDecimal(obj.Field8) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field8), Fonts.GetString(35498)), g_font1, Brushes.Black, g_rect, style)
 
                                 g_rect.Y = y + 303 + row_height * g_intrust_id
                                 strtext = obj.Field18
                                 g_rect.X = x + 255
                                 C1PdfDocument1.DrawString(strtext, g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 305
-                                If Val(obj.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field9), Fonts.GetString(35582)), g_font1, Brushes.Black, g_rect, style)
+                                If ToDecimal(obj.Field9) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field9), Fonts.GetString(35582)), g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 405
-                                If Val(obj.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field6), Fonts.GetString(35624)), g_font1, Brushes.Black, g_rect, style)
+                                If ToDecimal(obj.Field6) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field6), Fonts.GetString(35624)), g_font1, Brushes.Black, g_rect, style)
                             Else
                                 g_rect.Y = y + 303 + row_height * g_intrust_id
                                 strtext = obj.Field19
                                 g_rect.X = x + 255
                                 C1PdfDocument1.DrawString(strtext, g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 305
-                                If Val(obj.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field11), Fonts.GetString(35708)), g_font1, Brushes.Black, g_rect, style)
+                                If ToDecimal(obj.Field11) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field11), Fonts.GetString(35708)), g_font1, Brushes.Black, g_rect, style)
                                 g_rect.X = x + 405
-                                If Val(obj.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field9), Fonts.GetString(35750)), g_font1, Brushes.Black, g_rect, style)
+                                If ToDecimal(obj.Field9) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field9), Fonts.GetString(35750)), g_font1, Brushes.Black, g_rect, style)
                             End If
 
                             g_rect.Y = y + 325 + row_height * g_intrust_id
@@ -258,7 +258,7 @@ Partial Module Module_PrintForms
                             g_rect.X = x + 315
                             C1PdfDocument1.DrawString(CStr(obj.Field13), g_font1, Brushes.Black, g_rect, style)
                             g_rect.X = x + 410
-                            If Val(obj.Field14) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field14), Fonts.GetString(35828)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field14) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field14), Fonts.GetString(35828)), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.Y = y + 328 + row_height * g_intrust_id
                             strtext = ""
@@ -277,7 +277,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(CStr(obj.Field16), g_font1, Brushes.Black, g_rect, style)
 
                             g_rect.X = x + 410
-                            If Val(obj.Field17) > 0 Then C1PdfDocument1.DrawString(Format(Val(obj.Field17), Fonts.GetString(35948)), g_font1, Brushes.Black, g_rect, style)
+                            If ToDecimal(obj.Field17) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(obj.Field17), Fonts.GetString(35948)), g_font1, Brushes.Black, g_rect, style)
                         End If
                         ' The slot counter advances only after a record is found, so two forms are
                         ' placed per page.

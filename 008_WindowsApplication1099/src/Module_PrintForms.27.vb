@@ -178,18 +178,16 @@ Partial Module Module_PrintForms
 
                         PageRectangle.Y = y + 133 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 305
-                        ' Val reads only the leading numeric part of the text, so a value that
-                        ' does not start with a digit gives 0 and the box stays blank.
-                        If Val(m_main_1099.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field6), "YYYY"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If ToDecimal(m_main_1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field6), "YYYY"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '2. CUSIP Number 
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.Field9) > 0 Then
+                        If ToDecimal(m_main_1099.Field9) > 0 Then
                             ' The CUSIP is left-padded with zeros to nine digits, for example
                             ' 12345 prints as 000012345.
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field9), "000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field9), "000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         PageRectangle.X = x + 45
@@ -213,11 +211,11 @@ Partial Module Module_PrintForms
 
                         '5. Aggregate Amount Realized Upon the Deemed Distribution and Retirement of Shares
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.Field11) > 0 Then
+                        If ToDecimal(m_main_1099.Field11) > 0 Then
                             ' Amounts print with thousands separators and two decimals, for
                             ' example 1234.5 prints as 1,234.50. Zero and negative values leave
                             ' the box blank.
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field11), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field11), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         'Recipient's name
@@ -295,10 +293,10 @@ Partial Module Module_PrintForms
 
                         PageRectangle.Y = y + 220 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 305
-                        If Val(m_main_1099.Field12) > 0 Then
+                        If ToDecimal(m_main_1099.Field12) > 0 Then
                             ' The state ID number is left-padded to twelve digits, for example
                             ' 4567 prints as 000000004567.
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field12), "000000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field12), "000000000000"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         PageRectangle.X = x + 460
@@ -377,14 +375,14 @@ Partial Module Module_PrintForms
                         PageRectangle.X = x + 305
                         ' Math.Abs lets a negative amount print here too, with a leading minus.
                         ' The box at x + 405 below takes only positive values.
-                        If Math.Abs(Val(m_main_1099.Field13)) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field13), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If Math.Abs(ToDecimal(m_main_1099.Field13)) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field13), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '12. Amount In Local Currency
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field13), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If ToDecimal(m_main_1099.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field13), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '14. State: 
@@ -408,15 +406,15 @@ Partial Module Module_PrintForms
                         '16. State Tax Withheld
                         PageRectangle.Y = y + 316 + m_y_space * m_Index_for_1099_Print
                         PageRectangle.X = x + 305
-                        If Val(m_main_1099.Field15) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field15), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If ToDecimal(m_main_1099.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field15), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
 
                         End If
 
                         '17. State Income
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field16), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If ToDecimal(m_main_1099.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field16), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         ' 18. Local Identification Number:
@@ -432,8 +430,8 @@ Partial Module Module_PrintForms
 
                         '20. Local Income
                         PageRectangle.X = x + 205
-                        If Val(m_main_1099.Field25) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field25), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If ToDecimal(m_main_1099.Field25) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field25), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         '14. State: 
@@ -447,8 +445,8 @@ Partial Module Module_PrintForms
 
                         '16. State Tax Withheld
                         PageRectangle.X = x + 205
-                        If Val(m_main_1099.Field28) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field28), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If ToDecimal(m_main_1099.Field28) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field28), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
                         ' This box sits 12 units further left in the no-background layout.
@@ -464,8 +462,8 @@ Partial Module Module_PrintForms
 
                         '17. State Income
                         PageRectangle.X = x + 405
-                        If Val(m_main_1099.Field29) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(m_main_1099.Field29), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
+                        If ToDecimal(m_main_1099.Field29) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(m_main_1099.Field29), "#,##0.00"), n_Font_Type, Brushes.Black, PageRectangle, format1)
                         End If
 
 

@@ -189,14 +189,12 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(qsPayerInfo.Field4, ft, Brushes.Black, r, stf)
                         r.Y = y + 133 + (offsetY * rowCounter)
                         r.X = x + 305
-                        ' Val reads the leading number of the text, so an empty or non-numeric
-                        ' value becomes 0. Zero and negative amounts leave the box blank.
-                        If Val(qsPayerInfo.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field5), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field5), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 405
-                        If Val(qsPayerInfo.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field6), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field6), ""), ft, Brushes.Black, r, stf)
                         End If
 
 
@@ -210,8 +208,8 @@ Partial Module Module_PrintForms
                         r.X = x + 305
                         C1PdfDocument1.DrawString("", ft, Brushes.Black, r, stf)
                         r.X = x + 405
-                        If Val(qsPayerInfo.Field9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field9), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field9), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 370
                         r.Y = y + 175 + (offsetY * rowCounter)
@@ -243,8 +241,8 @@ Partial Module Module_PrintForms
 
                         r.Y = y + 220 + (offsetY * rowCounter)
                         r.X = x + 305
-                        If Val(qsPayerInfo.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field11), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field11), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 465
                         ms = qsPayerInfo.Field19
@@ -290,12 +288,12 @@ Partial Module Module_PrintForms
                         End If
 
                         r.X = x + 305
-                        If Math.Abs(Val(qsPayerInfo.Field12)) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field12), ""), ft, Brushes.Black, r, stf)
+                        If Math.Abs(ToDecimal(qsPayerInfo.Field12)) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field12), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 405
-                        If Val(qsPayerInfo.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field13), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field13), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         r.X = x + 45
@@ -308,12 +306,12 @@ Partial Module Module_PrintForms
 
                         r.Y = y + 328 + (offsetY * rowCounter)
                         r.X = x + 305
-                        If Val(qsPayerInfo.Field15) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field15), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field15), ""), ft, Brushes.Black, r, stf)
                         End If
                         r.X = x + 405
-                        If Val(qsPayerInfo.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field16), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field16), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         r.Y = y + 340 + (offsetY * rowCounter)
@@ -323,8 +321,8 @@ Partial Module Module_PrintForms
                         r.X = x + 115
                         C1PdfDocument1.DrawString(qsPayerInfo.Field24, ft, Brushes.Black, r, stf)
                         r.X = x + 205
-                        If Val(qsPayerInfo.Field25) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field25), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field25) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field25), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         r.Y = y + 353 + (offsetY * rowCounter)
@@ -334,8 +332,8 @@ Partial Module Module_PrintForms
                         r.X = x + 115
                         C1PdfDocument1.DrawString(qsPayerInfo.Field27, ft, Brushes.Black, r, stf)
                         r.X = x + 205
-                        If Val(qsPayerInfo.Field28) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field28), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field28) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field28), ""), ft, Brushes.Black, r, stf)
                         End If
 
                         ' The Copy B background places this CORRECTED text 10 units further right
@@ -349,8 +347,8 @@ Partial Module Module_PrintForms
                         ms = IIf(qsPayerInfo.Corrected, "CORRECTED", "")
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         r.X = x + 405
-                        If Val(qsPayerInfo.Field29) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(qsPayerInfo.Field29), ""), ft, Brushes.Black, r, stf)
+                        If ToDecimal(qsPayerInfo.Field29) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(qsPayerInfo.Field29), ""), ft, Brushes.Black, r, stf)
                         End If
                     End If
                     ' The slot is counted even when no vendor is found, so that half of the page

@@ -174,11 +174,11 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company.Item(1), drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        ' Val gives 0 for blank or non-numeric text, so zero, negative and
+                        ' ToDecimal gives 0 for blank or non-numeric text, so zero, negative and
                         ' unreadable amounts leave the box empty. For example, 1234.5 prints as
                         ' "1,234.50".
-                        If Val(result.Field1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field1), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field1), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
@@ -196,8 +196,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company.Item(5) + " " + ht_company.Item(6) + ", " + ht_company.Item(7), drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(result.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field2), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field2), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.Y = y + 110 + gap * RowCounter
@@ -219,13 +219,13 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_MainSecurityManager.StringDecrypt(mVendor.FederalID, g_MSGText), drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(result.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field6), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field6), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
-                        If Val(result.Field15) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field15), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field15), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
@@ -233,15 +233,15 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(mVendor.VendorName, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(result.Field7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field7), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field7), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
                         ' State ID numbers are zero-padded to ten digits. For example, 12345
                         ' prints as "0000012345".
-                        If Val(result.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field16), "#0000000000"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field16), "#0000000000"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.Y = y + 230 + gap * RowCounter
@@ -268,8 +268,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(result.Field8, drawFont, Brushes.Black, rec, sf)
 
                         rec.X = x + 405
-                        If Val(result.Field19) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field19), "#0000000000"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field19) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field19), "#0000000000"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45 + 411
@@ -281,33 +281,31 @@ Partial Module Module_PrintForms
                         rec.X = x + 45 + 290
                         C1PdfDocument1.DrawString(result.Field28, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 405
-                        If Val(result.Field17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field17), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field17), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 290 + gap * RowCounter
 
                         rec.X = x + 305
-                        If Val(result.Field9) > 0 Then
-                            ' Distribution codes print as at least two digits, so 7 becomes "07".
-                            ' Non-numeric codes give 0 through Val and are not printed.
-                            C1PdfDocument1.DrawString(Format(Val(result.Field9), "#00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field9), "#00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
                         C1PdfDocument1.DrawString(result.Field21, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 45 + 460
 
-                        If Val(result.Field23) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field23), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field23), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 305 + gap * RowCounter
 
-                        If Val(result.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field11), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field11), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 165
@@ -322,37 +320,37 @@ Partial Module Module_PrintForms
                         End If
 
                         rec.X = x + 305
-                        If Val(result.Field18) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field18), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field18), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
                         C1PdfDocument1.DrawString(result.Field24, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 45 + 460
-                        If Val(result.Field26) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field26), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field26) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field26), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 325 + gap * RowCounter
                         rec.X = x + 305
-                        If Val(result.Field14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field14), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field14), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 405
                         C1PdfDocument1.DrawString(result.Field22, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 45 + 460
-                        If Val(result.Field20) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field20), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field20), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
 
                         rec.X = x + 45
                         rec.Y = y + 340 + gap * RowCounter
                         C1PdfDocument1.DrawString(mVendor.VendorID, drawFont, Brushes.Black, rec, sf)
                         rec.X = x + 305
-                        If Val(result.Field12) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(result.Field12), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
+                        If ToDecimal(result.Field12) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(result.Field12), "#,##0.00"), drawFont, Brushes.Black, rec, sf)
                         End If
                         rec.X = x + 405
                         C1PdfDocument1.DrawString(result.Field25, drawFont, Brushes.Black, rec, sf)

@@ -147,11 +147,11 @@ Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company(1), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                         oPrintRect.X = x + 305
-                        ' Val gives 0 for empty or non-numeric text, so blank, zero and negative
+                        ' ToDecimal gives 0 for empty or non-numeric text, so blank, zero and negative
                         ' amounts print nothing. "#,###.00" turns 1234.5 into "1,234.50" and 0.5
                         ' into ".50".
-                        If Val(U1.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field2), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field2), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
 
                         oPrintRect.X = x + 45
@@ -184,8 +184,8 @@ Module Module_PrintForms
 
                         ' X must be reset here because the year moved it.
                         oPrintRect.X = x + 305
-                        If Val(U1.Field3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field3), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field3), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
 
                         'Payer's Federal ID
@@ -195,15 +195,15 @@ Module Module_PrintForms
 
                         'Box 2
                         oPrintRect.X = x + 305
-                        If Val(U1.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field4), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field4), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 2
 
                         'Box 3
                         oPrintRect.X = x + 405
-                        If Val(U1.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field5), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field5), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 3
 
@@ -231,15 +231,15 @@ Module Module_PrintForms
 
                         'Box 4
                         oPrintRect.X = x + 305
-                        If Val(U1.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field6), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field6), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 4
 
                         'Box 5
                         oPrintRect.X = x + 405
-                        If Val(U1.Field7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field7), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field7), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 5
 
@@ -260,8 +260,8 @@ Module Module_PrintForms
 
                             'Box 6
                             oPrintRect.X = x + 405
-                            If Val(U1.Field9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 6
                         Else
@@ -273,8 +273,8 @@ Module Module_PrintForms
 
                             'Box 6
                             oPrintRect.X = x + 405
-                            If Val(U1.Field9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 6
                         End If
@@ -282,15 +282,15 @@ Module Module_PrintForms
                         'Box 7
                         oPrintRect.Y = y + 225 + (RowInc * i)
                         oPrintRect.X = x + 305
-                        If Val(U1.Field10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field10), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field10), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 7
 
                         'Box 8
                         oPrintRect.X = x + 405
-                        If Val(U1.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field11), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field11), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 8
 
@@ -314,15 +314,15 @@ Module Module_PrintForms
 
                         'Box 9
                         oPrintRect.X = x + 305
-                        If Val(U1.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field13), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field13), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 9
 
                         'Box 10
                         oPrintRect.X = x + 405
-                        If Val(U1.Field14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field14), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field14), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 10
 
@@ -333,16 +333,16 @@ Module Module_PrintForms
                         ' prints for every year.
                         If Utility.g_strYear < 2025 Then
                             oPrintRect.X = x + 305
-                            If Val(U1.Field15) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field15), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field15) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field15), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 10
                         End If
 
                         'Box 10(b) Number
                         oPrintRect.X = x + 405
-                        If Val(U1.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(U1.Field16), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(U1.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field16), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box  10(b) Number
 
@@ -352,8 +352,8 @@ Module Module_PrintForms
                             ' Boxes 11 to 14 sit at y + 333 and y + 348 on the "A-Original" copy,
                             ' and at y + 326 and y + 338 on the others.
                             oPrintRect.X = x + 305
-                            If Val(U1.Field17) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field17) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
                             C1PdfDocument1.DrawString(U1.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
@@ -363,15 +363,15 @@ Module Module_PrintForms
                             oPrintRect.X = x + 45 + (460)
                             ' Boxes 12 and 14 sit at x + 505, which is the 460 added to the left
                             ' margin of 45.
-                            If Val(U1.Field19) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field19) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 12
                             'Box 13
                             oPrintRect.Y = y + 348 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If Val(U1.Field20) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field20) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
                             C1PdfDocument1.DrawString(U1.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
@@ -379,8 +379,8 @@ Module Module_PrintForms
 
                             'Box 14
                             oPrintRect.X = x + 45 + (460)
-                            If Val(U1.Field23) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 14
 
@@ -388,8 +388,8 @@ Module Module_PrintForms
                             'Box 11
                             oPrintRect.Y = y + 326 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If Val(U1.Field17) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field17) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
                             C1PdfDocument1.DrawString(U1.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
@@ -397,16 +397,16 @@ Module Module_PrintForms
 
                             'Box 12
                             oPrintRect.X = x + 45 + (460)
-                            If Val(U1.Field19) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field19) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 12
 
                             'Box 13
                             oPrintRect.Y = y + 338 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If Val(U1.Field20) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field20) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
                             C1PdfDocument1.DrawString(U1.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
@@ -414,8 +414,8 @@ Module Module_PrintForms
 
                             'Box 14
                             oPrintRect.X = x + 45 + (460)
-                            If Val(U1.Field23) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(U1.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 14
                         End If

@@ -152,10 +152,8 @@ Partial Module Module_PrintForms
 
                         'Box 4
                         PrintRectangle.X = x + 305
-                        ' Val reads only the leading numeric part. Zero, negative, empty or
-                        ' non-numeric values print nothing. Val("1234.5") prints as "1234.50".
-                        If Val(_Main1099.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field6), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field6), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Address
@@ -171,8 +169,8 @@ Partial Module Module_PrintForms
                         'Box 5
                         PrintRectangle.Y = y + 83 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Field7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field7), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field7), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Company Name
@@ -217,13 +215,13 @@ Partial Module Module_PrintForms
                         'Box 7
                         PrintRectangle.X = x + 305
                         PrintRectangle.Y = y + 140 + nJumpLines * RecordCount
-                        If Val(_Main1099.Field9) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field9), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field9) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field9), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        If Val(_Main1099.Field15) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field15), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field15) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field15), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Vendor Information *****************************************
@@ -241,13 +239,13 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_Vendor.VendorName, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Field18) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field18), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field18) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field18), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
-                        If Val(_Main1099.Field20) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field20), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field20) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field20), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
 
@@ -283,8 +281,8 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(strData, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
                         PrintRectangle.X = x + 435
-                        If Val(_Main1099.Field29) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field29), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field29) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field29), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.Y = y + 243 + nJumpLines * RecordCount
@@ -292,8 +290,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_Vendor.Main_AddressInfo.City, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Field21) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field21), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field21) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field21), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 445
@@ -309,30 +307,30 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_Main1099.Field16, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 405
-                        If Val(_Main1099.Field24) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field24), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field24) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field24), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Second State
                         PrintRectangle.Y = y + 290 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Field31) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field31), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field31) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field31), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
                         C1PdfDocument1.DrawString(_Main1099.Field19, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 505
-                        If Val(_Main1099.Field17) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field17), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field17) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field17), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         'Box 10
                         PrintRectangle.Y = y + 305 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 45
-                        If Val(_Main1099.Field27) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field27), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field27) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field27), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 165
@@ -345,8 +343,8 @@ Partial Module Module_PrintForms
 
                         'Box 9b
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Field14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field14), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field14), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
@@ -355,23 +353,23 @@ Partial Module Module_PrintForms
                         ' x + 45 + 460 equals x + 505, the same right-hand column as the
                         ' second-state income tax.
                         PrintRectangle.X = x + 45 + 460
-                        If Val(_Main1099.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field5), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat) 'HealthSaving
+                        If ToDecimal(_Main1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field5), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat) 'HealthSaving
                         End If
 
                         'Distribution Code
                         PrintRectangle.Y = y + 325 + nJumpLines * RecordCount
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Field8) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field8), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field8) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field8), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
                         C1PdfDocument1.DrawString(_Main1099.Field32, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 45 + 460
-                        If Val(_Main1099.Field26) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field26), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field26) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field26), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 45
@@ -382,16 +380,16 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(_Main1099.Field25, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 305
-                        If Val(_Main1099.Field23) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field23), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field23) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field23), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                         PrintRectangle.X = x + 405
                         C1PdfDocument1.DrawString(_Main1099.Field30, PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
 
                         PrintRectangle.X = x + 45 + 460
-                        If Val(_Main1099.Field28) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(_Main1099.Field28), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
+                        If ToDecimal(_Main1099.Field28) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(_Main1099.Field28), "0.00"), PrintFont, Brushes.Black, PrintRectangle, PrintFormat)
                         End If
 
                     End If

@@ -104,10 +104,7 @@ Partial Module Module_PrintForms
 
                             rc.X = x + 305 + 0
                             rc.Y = y + 50 + Y_ADJ * num_of_pages
-                            ' Prints only when Val gives a positive number. Format "0" drops
-                            ' leading zeros and anything after the first non-numeric character, so
-                            ' "00123" prints as "123" and "12A" as "12".
-                            If (Val(varClient.Field1) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Field1), "0"), font_07, Brushes.Black, rc, sf)
+                            If (ToDecimal(varClient.Field1) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(varClient.Field1), "0"), font_07, Brushes.Black, rc, sf)
 
                             rc.X = x + 45 + 0
                             rc.Y = y + 50 + 5 + Y_ADJ * num_of_pages
@@ -124,7 +121,7 @@ Partial Module Module_PrintForms
 
 
                             rc.X = x + 305 + 0
-                            If (Val(varClient.Field2) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Field2), "0"), font_07, Brushes.Black, rc, sf)
+                            If (ToDecimal(varClient.Field2) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(varClient.Field2), "0"), font_07, Brushes.Black, rc, sf)
                             If (Utility.g_strYear > 2018 AndAlso Utility.g_My1099Copy <> "Plain Paper") Then
                                 rc.X = x + 419 + 0
                                 rc.Y = y + 85 + 1 + Y_ADJ * num_of_pages
@@ -142,7 +139,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(objSecurity.StringDecrypt(varClientBilling.FederalID, Module_MSG.g_MSGText), font_07, Brushes.Black, rc, sf)
 
                             rc.X = x + 305 + 0
-                            If (Val(varClient.Field3) > 0) Then C1PdfDocument1.DrawString(Format(Val(varClient.Field3), "0"), font_07, Brushes.Black, rc, sf)
+                            If (ToDecimal(varClient.Field3) > 0) Then C1PdfDocument1.DrawString(Format(ToDecimal(varClient.Field3), "0"), font_07, Brushes.Black, rc, sf)
 
 
                             myStr = varClient.Field6

@@ -115,10 +115,10 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(CStr(ht_company(1)), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
                         rcArea.X = x + 305
                         rcArea.Y = y + 50 + OffsetY * cSpace
-                        ' Val gives 0 for blank or non-numeric text, so zero, negative and
+                        ' ToDecimal gives 0 for blank or non-numeric text, so zero, negative and
                         ' unreadable amounts leave the field empty.
-                        If Val(q1.Field1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(q1.Field1), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
+                        If ToDecimal(q1.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(q1.Field1), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
                         End If
 
                         rcArea.X = x + 45
@@ -138,8 +138,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(CStr(ht_company(5) + ", " + ht_company(6) + " " + ht_company(7)), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
 
                         rcArea.X = x + 305
-                        If Val(q1.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(q1.Field2), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
+                        If ToDecimal(q1.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(q1.Field2), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
                         End If
 
                         rcArea.X = x + 405
@@ -167,8 +167,8 @@ Partial Module Module_PrintForms
                         rcArea.Y = y + 122 + OffsetY * cSpace
 
                         rcArea.X = x + 305
-                        If Val(q1.Field3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(q1.Field3), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
+                        If ToDecimal(q1.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(q1.Field3), "0.00"), fnt_arial_11, Brushes.Black, rcArea, fmtRight)
                         End If
 
                         rcArea.X = x + 400

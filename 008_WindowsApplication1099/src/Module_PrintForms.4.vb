@@ -144,10 +144,10 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company(1), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 305
-                        ' Val yields 0 for blank or non-numeric text, and negative values fail the
+                        ' ToDecimal yields 0 for blank or non-numeric text, and negative values fail the
                         ' test, so those boxes are left empty. The same rule applies to every box
                         ' below.
-                        If Val(fr_whs.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field2), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14546)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field2) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field2), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14546)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 55 + nHeight * nCount
@@ -166,17 +166,17 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(ht_company(5) + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14552) + ht_company(6) + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14560) + ht_company(7), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 305
-                        If Val(fr_whs.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field3), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14598)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field3) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field3), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14598)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 110 + nHeight * nCount
                         C1PdfDocument1.DrawString(ht_company(8), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 305
-                        If Val(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14636)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14636)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
-                        If Val(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14674)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14674)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 158 + nHeight * nCount
@@ -188,11 +188,11 @@ Partial Module Module_PrintForms
 
                         t_pdfRect.X = x + 305
 
-                        If Val(fr_whs.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field6), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14712)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field6) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field6), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14712)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Field7) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field7), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14750)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field7) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field7), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14750)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 193 + nHeight * nCount
@@ -205,7 +205,7 @@ Partial Module Module_PrintForms
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field9), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14864)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field9) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field9), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14864)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         Else
 
@@ -215,7 +215,7 @@ Partial Module Module_PrintForms
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field9), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14940)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field9) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field9), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14940)), printFont, Brushes.Black, t_pdfRect, sf)
                         End If
 
                         t_pdfRect.X = x + 45
@@ -224,11 +224,11 @@ Partial Module Module_PrintForms
 
                         t_pdfRect.X = x + 305
 
-                        If Val(fr_whs.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field10), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14982)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field10) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field10), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14982)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field11), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15024)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field11) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field11), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15024)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 45
                         t_pdfRect.Y = y + 235 + nHeight * nCount
@@ -240,12 +240,12 @@ Partial Module Module_PrintForms
                         If Utility.g_strYear = 2021 Then
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Field13) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field13), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15080)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field13) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field13), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15080)), printFont, Brushes.Black, t_pdfRect, sf)
                         End If
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Field14) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field14), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15122)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field14) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field14), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15122)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.Y = y + 301 + nHeight * nCount
                         t_pdfRect.X = x + 45 + r_adj + 35
@@ -253,11 +253,11 @@ Partial Module Module_PrintForms
 
                         t_pdfRect.X = x + 305
 
-                        If Val(fr_whs.Field15) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field15), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15164)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field15) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field15), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15164)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         t_pdfRect.X = x + 405
 
-                        If Val(fr_whs.Field16) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field16), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15206)), printFont, Brushes.Black, t_pdfRect, sf)
+                        If ToDecimal(fr_whs.Field16) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field16), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15206)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         ' The bottom rows sit at offsets 333 and 348 for the copy matched by
                         ' eHJNYN113(15212), and at 326 and 338 for every other copy.
@@ -265,55 +265,55 @@ Partial Module Module_PrintForms
                             t_pdfRect.Y = y + 333 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Field17) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15286)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field17) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15286)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Field18) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15328)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field18) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15328)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Field19) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field19), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15370)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field19) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field19), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15370)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.Y = y + 348 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15412)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15412)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15454)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15454)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Field20) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field20), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15496)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field20) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field20), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15496)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         Else
                             t_pdfRect.Y = y + 326 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Field17) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15538)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field17) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field17), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15538)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Field18) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15580)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field18) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field18), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15580)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Field19) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field19), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15622)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field19) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field19), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15622)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.Y = y + 338 + nHeight * nCount
                             t_pdfRect.X = x + 305
 
-                            If Val(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15664)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field4) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field4), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15664)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 405
 
-                            If Val(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15706)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field5) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field5), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15706)), printFont, Brushes.Black, t_pdfRect, sf)
 
                             t_pdfRect.X = x + 45 + 460
 
-                            If Val(fr_whs.Field20) > 0 Then C1PdfDocument1.DrawString(Format(Val(fr_whs.Field20), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15748)), printFont, Brushes.Black, t_pdfRect, sf)
+                            If ToDecimal(fr_whs.Field20) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(fr_whs.Field20), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15748)), printFont, Brushes.Black, t_pdfRect, sf)
 
                         End If
                     End If

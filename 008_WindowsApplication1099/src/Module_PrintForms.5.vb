@@ -130,16 +130,16 @@ Partial Module Module_PrintForms
                         End If
                         l_rect.X = x + 305
                         l_rect.Y = y + 113 + horizontal_size * l_int
-                        ' An amount is printed only when Val gives a value above zero, so text
+                        ' An amount is printed only when ToDecimal gives a value above zero, so text
                         ' that is not a number leaves the box empty. It is formatted with group
                         ' separators, so 1234.5 becomes "1,234.50".
-                        If Val(l_result_main.Field1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field1), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If ToDecimal(l_result_main.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(l_result_main.Field1), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.Y = y + 142 + horizontal_size * l_int
                         l_rect.X = x + 305
-                        If Val(l_result_main.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field2), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If ToDecimal(l_result_main.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(l_result_main.Field2), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.X = x + 405
                         C1PdfDocument1.DrawString(l_result_main.Field3, sFont, Brushes.Black, l_rect, sFormat)
@@ -153,19 +153,19 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(l_security.StringDecrypt(l_result_vendors.FederalID, g_MSGText), sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.Y = y + 172 + horizontal_size * l_int
                         l_rect.X = x + 305
-                        If Val(l_result_main.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field4), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If ToDecimal(l_result_main.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(l_result_main.Field4), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.X = x + 405
-                        If Val(l_result_main.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field5), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If ToDecimal(l_result_main.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(l_result_main.Field5), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.X = x + 45
                         l_rect.Y = y + 195 + horizontal_size * l_int
                         C1PdfDocument1.DrawString(l_result_vendors.VendorName, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 305
-                        If Val(l_result_main.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(l_result_main.Field6), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
+                        If ToDecimal(l_result_main.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(l_result_main.Field6), "###,###,##0.00"), sFont, Brushes.Black, l_rect, sFormat)
                         End If
                         l_rect.Y = y + 220 + horizontal_size * l_int
                         l_rect.X = x + 292

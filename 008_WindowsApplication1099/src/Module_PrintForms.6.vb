@@ -118,8 +118,8 @@ Partial Module Module_PrintForms
                     g_rectagle.X = x + 305
                     ' Zero or non-numeric IDs are left blank. Others are zero-padded to seven
                     ' digits, so 1234 prints as 0001234.
-                    If Val(Company_1099.Field1) > 0 Then
-                        C1PdfDocument1.DrawString(Format(Val(Company_1099.Field1), "0000000"), font, Brushes.Black, g_rectagle, textFormat)
+                    If ToDecimal(Company_1099.Field1) > 0 Then
+                        C1PdfDocument1.DrawString(Format(ToDecimal(Company_1099.Field1), "0000000"), font, Brushes.Black, g_rectagle, textFormat)
                     End If
 
                     g_rectagle.Y = y + 122 + g_RowHeight * g_row

@@ -123,8 +123,8 @@ Partial Module Module_PrintForms
                         r1.X = x + 305
                         ' The amount is drawn only when it is positive. For example, 1234.5 prints
                         ' as "1,234.50".
-                        If Val(oRow.Field1) > 0 Then _
-                           C1PdfDocument1.DrawString(Format(Val(oRow.Field1), "#,#0.00"), f12, Brushes.Black, r1, sf1)
+                        If ToDecimal(oRow.Field1) > 0 Then _
+                           C1PdfDocument1.DrawString(Format(ToDecimal(oRow.Field1), "#,#0.00"), f12, Brushes.Black, r1, sf1)
 
                         r1.X = x + 45
                         r1.Y = y + 140 + iSeparation * iCount

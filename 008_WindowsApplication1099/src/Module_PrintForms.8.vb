@@ -108,10 +108,10 @@ Partial Module Module_PrintForms
                         ''amount paid mortage
                         rec.Y = y + 50 + (row_height * row)
                         rec.X = x + 305
-                        ' Val turns non-numeric text into 0, so zero, negative or unparsable
+                        ' ToDecimal turns non-numeric text into 0, so zero, negative or unparsable
                         ' amounts leave the box blank.
-                        If Val(objMain_1099.Field1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field1), eHJNYN113(17400)), fontReport_data, Brushes.Black, rec, sf)
+                        If ToDecimal(objMain_1099.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(objMain_1099.Field1), eHJNYN113(17400)), fontReport_data, Brushes.Black, rec, sf)
                         End If
 
                         RetrieveRoomFromAddressLine(strFirstAddress, strSecondAdress, ht_company(3), ht_company(4))
@@ -149,14 +149,14 @@ Partial Module Module_PrintForms
                         ''Mortgage Interest Received From Payers(S) / Borrower(S) (See instructions on back)
                         rec.Y = y + 145 + (row_height * row)
                         rec.X = x + 305
-                        If Val(objMain_1099.Field1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field1), eHJNYN113(17438)), fontReport_data, Brushes.Black, rec, sf)
+                        If ToDecimal(objMain_1099.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(objMain_1099.Field1), eHJNYN113(17438)), fontReport_data, Brushes.Black, rec, sf)
 
                         End If
 
                         rec.X = x + 405
-                        If Val(objMain_1099.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field4), eHJNYN113(17476)), fontReport_data, Brushes.Black, rec, sf)
+                        If ToDecimal(objMain_1099.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(objMain_1099.Field4), eHJNYN113(17476)), fontReport_data, Brushes.Black, rec, sf)
                         End If
 
                         ''NAME
@@ -190,8 +190,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(RetrieveZipCode(objVendor.Main_AddressInfo.Zip), fontReport_data, Brushes.Black, rec, sf)
 
                         rec.X = x + 305
-                        If Val(objMain_1099.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field5), eHJNYN113(17514)), fontReport_data, Brushes.Black, rec, sf)
+                        If ToDecimal(objMain_1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(objMain_1099.Field5), eHJNYN113(17514)), fontReport_data, Brushes.Black, rec, sf)
                         End If
 
                         'BOX11
@@ -216,8 +216,8 @@ Partial Module Module_PrintForms
                         C1PdfDocument1.DrawString(strOutput, fontReport_data, Brushes.Black, rec, sf)
 
                         rec.X = x + 405
-                        If Val(objMain_1099.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(objMain_1099.Field6), eHJNYN113(17670)), fontReport_data, Brushes.Black, rec, sf)
+                        If ToDecimal(objMain_1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(objMain_1099.Field6), eHJNYN113(17670)), fontReport_data, Brushes.Black, rec, sf)
 
                         End If
 

@@ -134,10 +134,10 @@ Partial Module Module_PrintForms
                         'box 1 - rents
                         rc.Y = y + 50 + delta * count
                         rc.X = x + 305
-                        ' Val gives 0 for text that is not numeric, so zero, negative or
+                        ' ToDecimal gives 0 for text that is not numeric, so zero, negative or
                         ' non-numeric amounts print nothing.
-                        If Val(record1099.Field1) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Field1), MSG(17968)), fontItem, Brushes.Black, rc, strFormat)
+                        If ToDecimal(record1099.Field1) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(record1099.Field1), MSG(17968)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                         'name
@@ -162,8 +162,8 @@ Partial Module Module_PrintForms
                         If g_strYear < 2018 Then
                             rc.X = x + 305
                             rc.Y = y + 88 + delta * count
-                            If Val(record1099.Field2) > 0 Then
-                                C1PdfDocument1.DrawString(Format(Val(record1099.Field2), MSG(18020)), fontItem, Brushes.Black, rc, strFormat)
+                            If ToDecimal(record1099.Field2) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(record1099.Field2), MSG(18020)), fontItem, Brushes.Black, rc, strFormat)
                             End If
                         End If
 
@@ -192,14 +192,14 @@ Partial Module Module_PrintForms
                         'box 8 misc amount - redundant
                         rc.Y = y + 145 + delta * count
                         rc.X = x + 305
-                        If Val(record1099.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Field4), MSG(18096)), fontItem, Brushes.Black, rc, strFormat)
+                        If ToDecimal(record1099.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(record1099.Field4), MSG(18096)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                         'box 11 date
                         rc.X = x + 405
-                        If Val(record1099.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Field5), MSG(18134)), fontItem, Brushes.Black, rc, strFormat)
+                        If ToDecimal(record1099.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(record1099.Field5), MSG(18134)), fontItem, Brushes.Black, rc, strFormat)
                         End If
                         'vendor address
                         If vendor.Main_AddressInfo.Address2.Length = 0 Then
@@ -220,8 +220,8 @@ Partial Module Module_PrintForms
 
                         'box 11 amount
                         rc.X = x + 305
-                        If Val(record1099.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Field6), MSG(18186)), fontItem, Brushes.Black, rc, strFormat)
+                        If ToDecimal(record1099.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(record1099.Field6), MSG(18186)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                         'account number - redundant
@@ -245,8 +245,8 @@ Partial Module Module_PrintForms
 
                         'Date box 10
                         rc.X = x + 405
-                        If Val(record1099.Field10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(Val(record1099.Field10), MSG(18342)), fontItem, Brushes.Black, rc, strFormat)
+                        If ToDecimal(record1099.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(record1099.Field10), MSG(18342)), fontItem, Brushes.Black, rc, strFormat)
                         End If
 
                     End If

@@ -136,10 +136,10 @@ Partial Module Module_PrintForms
                             rectF1.Y = y + 40 + (c2 * linecount)
                             rectF1.X = x + 305
 
-                            ' Amounts print only when Val is above zero, so zero, negative or
+                            ' Amounts print only when ToDecimal is above zero, so zero, negative or
                             ' non-numeric values leave the box empty. The format gives 1234.5 as
                             ' "1,234.50" and 0.5 as ".50".
-                            If Val(maindata.Field2) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field2), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field2) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field2), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             ' After 2024 the full year is printed in the 11-point font. For 2023
                             ' and 2024 only the last two digits are printed in 8 point, for
@@ -174,7 +174,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(ht_company.Item(3), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Field3) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field3), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field3) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field3), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 45
                             rectF1.Y = y + 75 + (c2 * linecount)
 
@@ -186,7 +186,7 @@ Partial Module Module_PrintForms
 
                             rectF1.X = x + 305
 
-                            If Val(maindata.Field4) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field4), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field4) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field4), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             rectF1.Y = y + 112 + (c2 * linecount)
                             rectF1.X = x + 45
@@ -196,10 +196,10 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.DrawString(securitymgr.StringDecrypt(vendordata.FederalID, g_MSGText), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Field5) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field5), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field5) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field5), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 405
 
-                            If Val(maindata.Field6) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field6), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field6) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field6), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             rectF1.X = x + 45
                             rectF1.Y = y + 138 + (c2 * linecount)
@@ -208,11 +208,11 @@ Partial Module Module_PrintForms
                             rectF1.Y = y + 148 + (c2 * linecount)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Field7) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field7), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field7) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field7), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             rectF1.X = x + 405
 
-                            If Val(maindata.Field8) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field8), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field8) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field8), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             ' With no second address line, Address1 moves down to the lower line.
                             ' Otherwise Address1 stays at y + 148 and Address2 takes y + 173.
@@ -231,22 +231,22 @@ Partial Module Module_PrintForms
                             If g_strYear > 2018 Then
                                 rectF1.X = x + 305
 
-                                If Val(maindata.Field9) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field9), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                                If ToDecimal(maindata.Field9) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field9), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             End If
 
                             rectF1.X = x + 405
 
-                            If Val(maindata.Field10) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field10), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field10) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field10), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 45
                             rectF1.Y = y + 195 + (c2 * linecount)
 
                             C1PdfDocument1.DrawString(vendordata.Main_AddressInfo.City & ", " + vendordata.Main_AddressInfo.State & " " + vendordata.Main_AddressInfo.Zip, ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 305
 
-                            If Val(maindata.Field11) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field11), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field11) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field11), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 405
 
-                            If Val(maindata.Field12) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field12), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field12) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field12), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
                             rectF1.X = x + 45
                             rectF1.Y = y + 220 + (c2 * linecount)
 
@@ -261,7 +261,7 @@ Partial Module Module_PrintForms
 
                             rectF1.X = x + 305
 
-                            If Val(maindata.Field13) > 0 Then C1PdfDocument1.DrawString(Format(Val(maindata.Field13), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
+                            If ToDecimal(maindata.Field13) > 0 Then C1PdfDocument1.DrawString(Format(ToDecimal(maindata.Field13), "###,###,###.00"), ft1, Brushes.Black, rectF1, sf_center)
 
                             tt4 = maindata.Field14
 
