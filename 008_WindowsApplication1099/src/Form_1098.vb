@@ -290,10 +290,10 @@ Friend Class Form_1098
     Private Sub TextaAmountBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles txtField1.Leave, txtField2.Leave, txtField4.Leave, txtField5.Leave, txtField6.Leave
         Try
-            ' Rounds to two places with group separators, e.g. "1234.567" becomes "1,234.57". Text
+            ' Rounds to two places without group separators, so the amounts Val reads stay whole. Text
             ' CDec cannot parse, including empty text, is cleared.
             Dim dblVal As Decimal = CDec(sender.Text)
-            sender.Text = Decimal.Round(dblVal, 2).ToString("#,###,###,##0.00")
+            sender.Text = Decimal.Round(dblVal, 2).ToString("0.00")
         Catch ex As Exception
             sender.Text = ""
         End Try

@@ -365,9 +365,9 @@ Friend Class Form_1098_T
             ' Empty or malformed text, such as "1.2.3" typed through the key filter, makes CDec
             ' throw, and the box is cleared instead.
             Dim decValue As Decimal = CDec(sender.Text)
-            ' N2 rounds to two places and adds group separators in the current culture, e.g.
-            ' 1234.567 becomes "1,234.57".
-            sender.Text = Math.Round(decValue, 2).ToString("N2")
+            ' F2 rounds to two places without group separators, which Val would stop at, e.g.
+            ' 1234.567 becomes "1234.57".
+            sender.Text = Math.Round(decValue, 2).ToString("F2")
 
         Catch
             sender.Text = ""

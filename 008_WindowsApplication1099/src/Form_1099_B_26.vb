@@ -347,7 +347,7 @@ Partial Class Form_1099_B_26
             Dim myvalue = CDec(sender.Text)
             ' Decimal.Round rounds half to even, so "12.345" becomes "12.34" and "12.355" becomes
             ' "12.36". Text that CDec cannot read, including an empty box, ends up empty.
-            sender.Text = Decimal.Round(myvalue, 2).ToString("N2")
+            sender.Text = Decimal.Round(myvalue, 2).ToString("F2")
         Catch ex As Exception
             sender.Text = ""
         End Try

@@ -345,9 +345,9 @@ Friend Class Form_1099_DIV
             Dim temp As Decimal = CDec(sender.Text)
 
             ' Decimal.Round uses banker's rounding, so 2.345 becomes 2.34 and 2.355 becomes 2.36.
-            ' The "n2" format adds the culture's group separator, so in en-US 1234.5 shows as
-            ' "1,234.50".
-            sender.Text = Decimal.Round(temp, 2).ToString("n2")
+            ' The "F2" format has no group separator, which Val would stop at, so 1234.5 shows as
+            ' "1234.50".
+            sender.Text = Decimal.Round(temp, 2).ToString("F2")
 
         Catch ex As Exception
             ' Empty or unparsable text, such as "1.2.3", clears the box instead of raising an

@@ -290,9 +290,9 @@ Friend Class Form_1099_K_26
         Try
             ' Any text CDec cannot parse, including an empty box, is cleared rather than kept.
             ' Decimal.Round rounds halves to the even digit, so 2.345 becomes 2.34 and 2.355
-            ' becomes 2.36; "1234.5" is shown as "1,234.50".
+            ' becomes 2.36; "1234.5" is shown as "1234.50".
             Dim dblValue As Decimal = CDec(sender.Text)
-            sender.Text = Decimal.Round(dblValue, 2).ToString("#,##0.00")
+            sender.Text = Decimal.Round(dblValue, 2).ToString("0.00")
         Catch es As Exception
             sender.Text = ""
         End Try

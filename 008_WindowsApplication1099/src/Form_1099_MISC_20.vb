@@ -341,7 +341,7 @@ Friend Class Form_1099_MISC_20
             ' Decimal.Round rounds halves to even, so 12.345 becomes 12.34 and 12.355 becomes
             ' 12.36.
             Dim tmpVal As Decimal = sender.Text
-            sender.Text = Decimal.Round(tmpVal, 2).ToString("N2")
+            sender.Text = Decimal.Round(tmpVal, 2).ToString("F2")
         Catch ex As Exception
             sender.Text = ""
         End Try

@@ -226,9 +226,9 @@ Friend Class Form_1099_PATR
     Private Sub TextaAmountBox_Leave(sender As Object, e As System.EventArgs) Handles txtField1.Leave, txtField2.Leave, txtField3.Leave, txtField4.Leave, txtField5.Leave, txtField6.Leave, txtField7.Leave, txtField8.Leave, txtField9.Leave, txtField10.Leave, txtField11.Leave, txtField12.Leave
         Try
             ' Text that does not convert, including empty text, throws and clears the box.
-            ' Example: "1234.5" becomes "1,234.50" under comma grouping.
+            ' Example: "1234.5" becomes "1234.50", without grouping, which Val would stop at.
             Dim myAmount As Decimal = sender.Text
-            sender.Text = Decimal.Round(myAmount, 2).ToString("N2")
+            sender.Text = Decimal.Round(myAmount, 2).ToString("F2")
         Catch ex As Exception
             sender.Text = ""
         End Try

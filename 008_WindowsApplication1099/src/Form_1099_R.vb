@@ -290,9 +290,9 @@ Partial Friend Class Form_1099_R
             ' The conversion uses the current culture. Empty or unreadable text throws, and the
             ' field is blanked.
             dblAmount = sender.Text
-            ' The text is rounded to two places with group separators, for example "1234.5"
-            ' becomes "1,234.50" and "0" becomes "0.00".
-            sender.Text = CDec(Math.Round(dblAmount, 2)).ToString("####,###,##0.00")
+            ' The text is rounded to two places without group separators, for example "1234.5"
+            ' becomes "1234.50" and "0" becomes "0.00".
+            sender.Text = CDec(Math.Round(dblAmount, 2)).ToString("0.00")
         Catch ex As Exception
             sender.Text = ""
         End Try

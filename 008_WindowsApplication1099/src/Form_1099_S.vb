@@ -186,8 +186,8 @@ Friend Class Form_1099_S
             ' Empty or non-numeric text fails this conversion, and the box is cleared.
             Dim _temp As Decimal = sender.Text()
             ' Decimal.Round rounds half to even, so "12.345" becomes 12.34 and "12.355" becomes
-            ' 12.36, shown with the group separators of the current culture.
-            sender.Text = (Decimal.Round(_temp, 2)).ToString("N")
+            ' 12.36, shown without group separators, which Val would stop at.
+            sender.Text = (Decimal.Round(_temp, 2)).ToString("F")
         Catch ex As Exception
             sender.Text = ""
         End Try

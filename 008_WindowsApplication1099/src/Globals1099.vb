@@ -17,7 +17,7 @@ Partial Module Module_1099
     Friend Const checked As String = "X"
 
     ' Amount format of the entry screens' boxes.
-    Friend Const g_AmountFormat As String = "###,###,###,###,###,##0.00"
+    Friend Const g_AmountFormat As String = "0.00"
 
     ' 1099-DIV box numbers as the box list holds them, upper-cased.
     Friend Const BOXTYPE_DIV_1A As String = "1A"
