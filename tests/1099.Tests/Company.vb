@@ -107,6 +107,11 @@ Public Class Company
         Return text
     End Function
 
+    ''' <summary>A control of a window by the name its designer gives it.</summary>
+    Public Shared Function Part(ByVal frm As Form, ByVal name As String) As Control
+        Return DirectCast(frm.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(frm), Control)
+    End Function
+
     ''' <summary>Shows a window without waiting and lets it load.</summary>
     Public Shared Function Opened(Of T As Form)(ByVal frm As T) As T
         frm.Show()

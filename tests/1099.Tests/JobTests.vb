@@ -262,12 +262,12 @@ Public Class JobTests
         Utility.g_blnAddNewInformation = True
         Dim messages As New List(Of String)
         Company.Answering(Sub(f)
-                              Dim ok = f.GetType().GetProperty("ActOk", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase)
+                              Dim ok = f.GetType().GetProperty("ActOk", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase)
                               If ok Is Nothing Then
                                   messages.Add(f.Text)
                                   f.Close()
                               ElseIf Not f.IsDisposed Then
-                                  Later(f, Sub() DirectCast(ok.GetValue(f), Button).PerformClick())
+                                  Later(f, Sub() DirectCast(Company.Part(f, "ActOk"), Button).PerformClick())
                               End If
                           End Sub, Sub() GetType(MainForm1099).Assembly.GetType("WindowsApplication_1099.Module_1099").GetMethod(show, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing))
         Assert.Empty(messages)
