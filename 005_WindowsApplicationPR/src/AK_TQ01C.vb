@@ -7,7 +7,7 @@ Imports C1.Win.C1Command
 
 Partial Class AK_TQ01C
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

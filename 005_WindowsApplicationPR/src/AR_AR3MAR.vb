@@ -6,7 +6,7 @@ Friend Class AR_AR3MAR
     Dim myTextBoxArray0() As TextBox
     Dim myTextBoxArray1() As TextBox
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
 
         Me.Close()
 

@@ -3,7 +3,7 @@ Imports System.IO
 
 Friend Class AR_AR941M
 
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -10,7 +10,7 @@ Imports C1.Win.C1Input
 ''' </summary>
 Friend Class AR_DWS_ARK_209B
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -8,7 +8,7 @@ Imports System.IO
 Partial Class AZ_A1_QRT
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub AZ_A1_QRT_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AZ_A1_QRT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
         myTaxLiabilityTextBoxArray = New TextBox() {TextBox9, TextBox10, TextBox11, TextBox12, TextBox13, TextBox14, TextBox15, TextBox16, TextBox17}

@@ -7,7 +7,7 @@ Imports System.IO
 ''' </summary>
 Friend Class AZ_A1_R_18
 
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -6,7 +6,7 @@ Friend Class AZ_UC018
     ''' No Handles clause is attached. When the form is shown with ShowDialog, the button's Cancel
     ''' DialogResult closes it.
     ''' </summary>
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

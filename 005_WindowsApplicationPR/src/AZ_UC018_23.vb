@@ -5,7 +5,7 @@ Imports C1.Util.Localization
 Imports C1.Win.C1List
 Partial Friend Class AZ_UC018_23
 
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub AZ_UC018_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -46,7 +46,7 @@ Partial Class CA_DE9C
         Me.Close()
     End Sub
 
-    Private Sub CA_DE9C_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CA_DE9C_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ' set us visual style
         VisualStyle = Utility.g_ProgramVisualStyle

@@ -5,7 +5,7 @@ Imports C1.Win.C1FlexGrid
 ''' </summary>
 Class CO_UITR_1A
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 End Class

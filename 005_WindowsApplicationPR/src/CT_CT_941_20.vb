@@ -7,7 +7,7 @@ Partial Class CT_CT_941_20
     Dim myTextBoxArray2 As TextBox()
     Dim myTextBoxArray3 As TextBox()
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -1,7 +1,7 @@
 Partial Class FL_RT6_RT6A_27
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -1,6 +1,6 @@
 Friend Class GA_G_1003
 #Region "Cancel"
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
 
         Me.Close()
 

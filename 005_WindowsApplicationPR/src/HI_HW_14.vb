@@ -20,7 +20,7 @@ Imports C1.Util
 ''' </summary>
 Friend Class HI_HW_14
     Inherits C1.Win.C1Ribbon.C1RibbonForm
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub HI_HW_14_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -6,7 +6,7 @@ Imports System.IO
 Imports WELSANOR
 
 Partial Class HI_HW_14_19
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -1,5 +1,5 @@
 Friend Class HI_HW_3_18
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

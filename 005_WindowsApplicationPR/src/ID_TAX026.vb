@@ -14,7 +14,7 @@ Imports WELSANOR
 Friend Class ID_TAX026
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -31,11 +31,11 @@ Partial Friend Class IL_941_20
 
 #Region "Form Events"
 
-    Private Sub ActCancel_Click(sender As Object, e As System.EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 
-    Private Sub IL_941_20_Load(sender As Object, e As System.EventArgs)
+    Private Sub IL_941_20_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         Me.VisualStyle = g_ProgramVisualStyle
 

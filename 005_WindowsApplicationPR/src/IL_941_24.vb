@@ -35,11 +35,11 @@ Partial Class IL_941_24
     Friend WithEvents TextBox7 As TextBox
 #Region "Menu & Routine Bar Code -- TEMPLATE"
 #Region "Testing data"
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 
-    Private Sub IL_941_24_Load(sender As Object, e As EventArgs)
+    Private Sub IL_941_24_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = Utility.g_ProgramVisualStyle
         ' A year other than 2024, 2025 or 2026 leaves both form backgrounds unset.
         Select Case g_Year

@@ -2,7 +2,7 @@ Imports C1.Win.C1FlexGrid
 
 Partial Class IL_Schedule_P
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -1,6 +1,6 @@
 Class IL_UI_40A
 
-    Private Sub ActCancel_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ActCancel_Click(sender As System.Object, e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

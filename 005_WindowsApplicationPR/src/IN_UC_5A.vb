@@ -42,10 +42,10 @@ Partial Friend Class IN_UC_5A
     Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
 
-    Private Sub ActCancel_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ActCancel_Click(sender As System.Object, e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
-    Private Sub IN_UC_5A_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub IN_UC_5A_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         Call RetrieveInfomation()
     End Sub

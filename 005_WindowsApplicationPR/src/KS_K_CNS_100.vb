@@ -10,7 +10,7 @@ Imports C1.Win.C1Report
 ''' </summary>
 Friend Class KS_K_CNS_100
     Inherits C1.Win.C1Ribbon.C1RibbonForm
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
 
     End Sub

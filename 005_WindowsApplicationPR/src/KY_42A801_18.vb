@@ -1,6 +1,6 @@
 Partial Class KY_42A801_18
 #Region "	Buttons Events ......"
-	Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
 		Me.Close()
 	End Sub
 #End Region

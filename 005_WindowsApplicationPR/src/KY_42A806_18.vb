@@ -5,7 +5,7 @@ Imports System.IO
 Imports C1.Win.C1Command
 
 Friend Class KY_42A806_18
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -1,7 +1,7 @@
 Imports System.IO
 Partial Friend Class LA_L1
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

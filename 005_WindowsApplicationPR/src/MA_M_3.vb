@@ -6,7 +6,7 @@ Imports System.IO
 ''' </summary>
 Friend Class MA_M_3
     Private myTextBoxArray0() As TextBox
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

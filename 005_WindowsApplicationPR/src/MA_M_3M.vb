@@ -4,7 +4,7 @@ Imports C1.Win
 Imports System.Drawing
 Friend Class MA_M_3M
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub MA_M_3M_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

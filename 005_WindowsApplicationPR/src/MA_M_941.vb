@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 Imports System.Data.OleDb
 
 Friend Class MA_M_941
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

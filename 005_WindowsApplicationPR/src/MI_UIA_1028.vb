@@ -5,7 +5,7 @@ Imports System.Data.SqlServerCe
 
 Partial Class MI_UIA_1028
 #Region "Command Button Events..."
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 #End Region

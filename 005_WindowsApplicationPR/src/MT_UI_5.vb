@@ -2,7 +2,7 @@
 Imports System.IO
 Friend Class MT_UI_5
     Inherits C1.Win.C1Ribbon.C1RibbonForm
-   Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub MT_UI_5_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

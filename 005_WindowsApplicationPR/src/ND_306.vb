@@ -2,7 +2,7 @@ Imports C1.C1Pdf
 Imports System.IO
 Imports C1.Win.C1Command
 Friend Class ND_306
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

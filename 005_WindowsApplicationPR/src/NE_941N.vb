@@ -1,6 +1,6 @@
 Imports System.Math
 Friend Class NE_941N
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub NE_941N_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -7,7 +7,7 @@ Class NE_UI11W
 
 #Region " System Function "
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub NE_UI11W_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

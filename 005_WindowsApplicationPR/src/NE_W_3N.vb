@@ -6,7 +6,7 @@ Imports System.IO
 ''' </summary>
 Friend Class NE_W_3N
 
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -3,7 +3,7 @@ Imports System.IO
 
 Partial Class NH_NHES
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
 
         Me.Close()
 

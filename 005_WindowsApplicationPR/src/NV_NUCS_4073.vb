@@ -3,7 +3,7 @@
 ''' quarter, and a PDF drawn over the form image.
 ''' </summary>
 Class NV_NUCS_4073
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub NV_NUCS_4073_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -8,6 +8,7 @@ Partial Class NY_NYS_45_19
 
     Private Sub InitializeComponent()
         Me.ActPrint = New C1.Win.C1Input.C1Button()
+        Me.ActCancel = New C1.Win.C1Input.C1Button()
         Me.C1FlexGrid = New C1.Win.C1FlexGrid.C1FlexGrid()
         Me.C1PdfDocument1 = New C1.C1Pdf.C1PdfDocument()
         Me.C1PictureBox1 = New C1.Win.C1Input.C1PictureBox()
@@ -90,6 +91,11 @@ Partial Class NY_NYS_45_19
         Me.ActPrint.Text = "Print"
         Me.ActPrint.Size = New Size(90, 28)
         Me.pnlButtons.Controls.Add(Me.ActPrint)
+        Me.ActCancel.Name = "ActCancel"
+        Me.ActCancel.Text = "Exit"
+        Me.ActCancel.DialogResult = DialogResult.Cancel
+        Me.ActCancel.Size = New Size(90, 28)
+        Me.pnlButtons.Controls.Add(Me.ActCancel)
         Me.C1FlexGrid.Name = "C1FlexGrid"
         Me.C1FlexGrid.SetBounds(10, 10, 640, 200)
         Me.pnlFields.Controls.Add(Me.C1FlexGrid)
@@ -326,6 +332,7 @@ Partial Class NY_NYS_45_19
     End Sub
 
     Friend WithEvents ActPrint As C1.Win.C1Input.C1Button
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
     Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
     Friend WithEvents C1PictureBox1 As C1.Win.C1Input.C1PictureBox
     Friend WithEvents C1PictureBox2 As C1.Win.C1Input.C1PictureBox

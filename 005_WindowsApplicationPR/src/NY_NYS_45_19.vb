@@ -36,10 +36,10 @@ Partial Friend Class NY_NYS_45_19
     Friend WithEvents TextBox62 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox61 As System.Windows.Forms.TextBox
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
-    Private Sub NY_NYS_45_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NY_NYS_45_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         RetrieveInfomation()
     End Sub

@@ -50,7 +50,7 @@ Partial Class NY_NYS_45_25
     ''' <summary>
     ''' Closes the form; this handler writes none of the field values back.
     ''' </summary>
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 
@@ -58,7 +58,7 @@ Partial Class NY_NYS_45_25
     ''' Sets the form page images for the selected tax year, then loads the saved return data into
     ''' the fields.
     ''' </summary>
-    Private Sub NY_NYS_45_25_Load(sender As Object, e As EventArgs)
+    Private Sub NY_NYS_45_25_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Takes the program-wide visual style so this form matches the rest of the application.
         Visualstyle = g_ProgramVisualStyle
         ' Only 2026 uses the next year's pages; every other value of g_Year, earlier or later,

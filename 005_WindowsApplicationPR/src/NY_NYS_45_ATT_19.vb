@@ -10,7 +10,7 @@ Imports Microsoft.VisualBasic.FileIO.FileSystem
 ''' printing, it reuses their positions as PDF coordinates.
 ''' </summary>
 Friend Class NY_NYS_45_ATT_19
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

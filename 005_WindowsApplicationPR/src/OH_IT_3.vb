@@ -1,6 +1,6 @@
 Friend Class OH_IT_3
     Inherits C1.Win.C1Ribbon.C1RibbonForm
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub ActPrint_Click(sender As System.Object, e As System.EventArgs) Handles ActPrint.Click

@@ -6,7 +6,7 @@ Imports C1.Win.C1FlexGrid
 Friend Class OK_WTH10001
 
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -3,7 +3,7 @@ Imports C1.Win.C1Ribbon
 Imports System.IO
 Partial Class OK_WTH10004
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
 
         Me.Close()
     End Sub

@@ -1,5 +1,5 @@
 Partial Friend Class OR_132
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub OR_132_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

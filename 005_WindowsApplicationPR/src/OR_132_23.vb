@@ -3,7 +3,7 @@ Imports System.IO
 Partial Friend Class OR_132_23
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

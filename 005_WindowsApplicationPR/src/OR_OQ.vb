@@ -56,11 +56,11 @@ Partial Class OR_OQ
     Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
 
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 
-    Private Sub OR_OQ_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OR_OQ_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         ' The list is filled first so the saved depositor type can be selected by index.
         GetListDepositors(Me.ComboBox1)

@@ -7,7 +7,7 @@ Imports C1.Win.C1FlexGrid
 Partial Class OR_STT_1_20
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -5,7 +5,7 @@ Imports C1.C1Pdf
 ''' draws them onto the form image as a PDF.
 ''' </summary>
 Friend Class OR_STT_A_19
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub OR_STT_A_19_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -41,7 +41,7 @@ Partial Friend Class PR_940_20
        
     End Sub
 
-    Private Sub PR_940_20_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PR_940_20_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'This section of code deals the time aspect of this procedure
         Me.VisualStyle = g_ProgramVisualStyle
 

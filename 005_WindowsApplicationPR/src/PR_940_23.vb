@@ -65,7 +65,7 @@ Partial Friend Class PR_940_23
     ''' The box arrays must be built before RetrieveGeneralInfomation runs, because it writes into
     ''' them by index. Calculate940 runs only after the fields are filled.
     ''' </summary>
-    Private Sub PR_940_23_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PR_940_23_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         VisualStyle = Utility.g_ProgramVisualStyle
         ' Form images exist only for 2023 and 2024. Any other year closes the form.
         Select Case Utility.g_Year

@@ -59,7 +59,7 @@ Partial Friend Class PR_940_25
         End If
     End Sub
 
-    Private Sub PR_940_25_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub PR_940_25_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
         Select Case g_Year

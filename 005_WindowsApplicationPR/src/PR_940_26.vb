@@ -61,7 +61,7 @@ Partial Class PR_940_26
         End If
     End Sub
 
-    Private Sub PR_940_26_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PR_940_26_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.VisualStyle = Utility.g_ProgramVisualStyle
 

@@ -52,7 +52,7 @@ Partial Friend Class PR_941_21
     ''' Runs only if attached to the form's Load event elsewhere, since it has no Handles clause.
     ''' The order below is a sequence: each step runs after the ones above it.
     ''' </summary>
-    Private Sub PR_941_21_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PR_941_21_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Takes the app-wide style so this form looks like the rest of the program.
         Me.VisualStyle = g_ProgramVisualStyle
 

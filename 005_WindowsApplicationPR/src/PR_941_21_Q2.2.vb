@@ -14,7 +14,7 @@ Partial Class PR_941_21_Q2
     Friend WithEvents TextBox215 As TextBox
     Friend WithEvents TextBox214 As TextBox
 
-    Private Sub PR_941_21_Q2_Load(sender As Object, e As EventArgs)
+    Private Sub PR_941_21_Q2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.VisualStyle = g_ProgramVisualStyle
 

@@ -21,7 +21,7 @@ Partial Friend Class PR_941_22
     Friend WithEvents TextBox214 As TextBox
     Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
 
-    Private Sub PR_941_22_Load(sender As Object, e As EventArgs)
+    Private Sub PR_941_22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.VisualStyle = DirectCast(g_ProgramVisualStyle, C1.Win.C1Ribbon.VisualStyle)
 

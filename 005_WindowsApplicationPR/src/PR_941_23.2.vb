@@ -22,7 +22,7 @@ Partial Class PR_941_23
     Friend WithEvents TextBox214 As System.Windows.Forms.TextBox
     Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
 
-    Private Sub PR_941_23_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub PR_941_23_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
         Call Module_Main.GetListDepositors(ComboBox1)

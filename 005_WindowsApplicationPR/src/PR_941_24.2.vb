@@ -22,7 +22,7 @@ Partial Class PR_941_24
     Friend WithEvents TextBox188 As TextBox
     Friend WithEvents C1PdfDocument1 As C1.C1Pdf.C1PdfDocument
 
-    Private Sub PR_941_24_Load(sender As Object, e As EventArgs)
+    Private Sub PR_941_24_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = Utility.g_ProgramVisualStyle
 
         ' The boxes are appended and nothing here clears the lists first, so a second call would

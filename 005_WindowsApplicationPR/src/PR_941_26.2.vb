@@ -48,7 +48,7 @@ Partial Class PR_941_26
         Me.Close()
     End Sub
 
-    Private Sub PR_941_26_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PR_941_26_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = CType(g_ProgramVisualStyle, C1.Win.C1Ribbon.VisualStyle)
         GetMounthCollections()
         'get the list of the depositors

@@ -37,7 +37,7 @@ Partial Friend Class PR_943_21
     ''' exist before RetrieveGeneralInfomation writes into them, and Calculate943 runs last because
     ''' it reads ComboBox1.SelectedIndex.
     ''' </summary>
-    Private Sub PR_943_21_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PR_943_21_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         Call GetListDepositors(ComboBox1)
         Call GetScreenXMLInformation()

@@ -33,7 +33,7 @@ Partial Class PR_943_22
     ''' The text box arrays must exist before RetrieveGeneralInfomation indexes them. Calculate943
     ''' runs last because it reads ComboBox1.SelectedIndex.
     ''' </summary>
-    Private Sub PR_943_22_Load(sender As Object, e As EventArgs)
+    Private Sub PR_943_22_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         Call GetListDepositors(ComboBox1)
         Call GetScreenXMLInformation()

@@ -77,7 +77,7 @@ Partial Class PR_943_23
 
     Dim myTextBoxArray1 As TextBox()
     Dim myTextBoxArray2 As TextBox()
-    Private Sub PR_943_22_Load(sender As Object, e As System.EventArgs)
+    Private Sub PR_943_22_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
         ' The depositor list must be filled before GetScreenXMLInformation sets SelectedIndex.

@@ -52,7 +52,7 @@ Partial Friend Class PR_943_24
     ''' Load order matters: the depositor list is filled before the saved index is applied, and page
     ''' images and text box arrays are set before the return is filled and recalculated.
     ''' </summary>
-    Private Sub PR_943_24_Load(sender As Object, e As EventArgs)
+    Private Sub PR_943_24_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Apply Theme
         Me.VisualStyle = g_ProgramVisualStyle
 

@@ -87,7 +87,7 @@ Partial Friend Class PR_943_25
     ''' Order matters here. The depositor list must be filled before the saved index is applied, and
     ''' the box arrays must exist before company data is split into them.
     ''' </summary>
-    Private Sub PR_943_25_Load(sender As Object, e As EventArgs)
+    Private Sub PR_943_25_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
         Module_Main.GetListDepositors(ComboBox1)

@@ -9,7 +9,7 @@ Imports eus4fsUra60Dryv9b2
 Partial Class PR_944_23
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub PR_944_23_Load(sender As Object, e As EventArgs)
+    Private Sub PR_944_23_Load(sender As Object, e As EventArgs) Handles MyBase.Load
   ' Se agrega al estilo de las formas 16-3-2010
         Me.VisualStyle = CType(g_ProgramVisualStyle, C1.Win.C1Ribbon.VisualStyle)
 

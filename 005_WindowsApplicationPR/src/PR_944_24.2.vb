@@ -9,7 +9,7 @@ Imports C1.Win.C1FlexGrid
 Partial Friend Class PR_944_24
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub PR_944_24_Load(sender As Object, e As EventArgs)
+    Private Sub PR_944_24_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         Select Case g_Year
             ' Only 2024 loads form images here; for other years the picture boxes keep whatever

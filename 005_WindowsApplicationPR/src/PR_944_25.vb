@@ -8,7 +8,7 @@ Partial Class PR_944_25
     ''' to Months(12). The box arrays must be built before RetrieveGeneralInfomation fills them.
     ''' Background images are set only for 2025.
     ''' </summary>
-    Private Sub PR_944_25_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PR_944_25_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.VisualStyle = Utility.g_ProgramVisualStyle
         Dim TempYear As Integer

@@ -7,7 +7,7 @@ Partial Class PR_944_26
     Friend WithEvents TextBox457 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox458 As System.Windows.Forms.TextBox
 
-    Private Sub PR_944_26_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PR_944_26_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f944_1.GetHbitmap())
         Me.C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f944_2.GetHbitmap())

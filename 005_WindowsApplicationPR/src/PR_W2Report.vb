@@ -7,7 +7,7 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Class PR_W2Report
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub PR_W2Report_Load(sender As Object, e As EventArgs)
+    Private Sub PR_W2Report_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
         Me.Label1.Text = g_Year.ToString

@@ -21,7 +21,7 @@ Partial Class PR_W2c
 	Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
 		Me.Close()
 	End Sub
-	Private Sub PR_W2c_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub PR_W2c_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Me.VisualStyle = g_ProgramVisualStyle
 		' For example, a g_Year of 23 gives "calendar year 2023".
 		Me.Text = Me.Text & " for calendar year 20" & g_Year.ToString & " (Forms Copy B)"

@@ -21,7 +21,7 @@ Partial Class PR_W2c_23
     Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
-    Private Sub PR_W2c_23_Load(sender As Object, e As EventArgs)
+    Private Sub PR_W2c_23_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         Me.Text = Me.Text & " " & g_Year.ToString & " "
         txtControlNumber.Text = g_Year.ToString

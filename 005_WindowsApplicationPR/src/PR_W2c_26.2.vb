@@ -27,7 +27,7 @@ Partial Class PR_W2c_26
         Close()
     End Sub
 
-    Private Sub PR_W2c_26_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub PR_W2c_26_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         Me.Text = Me.Text & My.Resources.strKhaiBaoCheck2_Nam & g_Year.ToString & My.Resources.strKhaiBaoCheck2_ThongTin
         txtControlNumber.Text = g_Year.ToString

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports C1.C1Pdf
 Partial Friend Class RI_TX17_24
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

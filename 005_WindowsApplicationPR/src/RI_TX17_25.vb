@@ -1,6 +1,6 @@
 Partial Class RI_TX17_25
 
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
 
         Me.Close()
 

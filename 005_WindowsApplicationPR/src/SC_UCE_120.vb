@@ -5,7 +5,7 @@ Imports System.IO
 
 Class SC_UCE_120
 #Region "Initial Setup"
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Close()
     End Sub
 

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports C1.Win.C1FlexGrid
 
 Partial Class SC_UCE_120A
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

@@ -5,7 +5,7 @@ Imports System.Drawing.Text
 
 Class SC_WH_1606
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub SC_WH_1606_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

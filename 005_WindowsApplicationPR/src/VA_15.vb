@@ -8,7 +8,7 @@ Imports WindowsApplication_PR.Module_Calculation
 ''' </summary>
 Friend Class VA_15
 
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 

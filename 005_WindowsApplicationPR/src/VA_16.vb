@@ -1,7 +1,7 @@
 Imports System.IO
 Friend Class VA_16
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub VA_16_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

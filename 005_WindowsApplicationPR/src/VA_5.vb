@@ -8,7 +8,7 @@ Imports C1.Win.C1FlexGrid
 ''' </summary>
 Friend Class VA_5
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub VA_5M_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

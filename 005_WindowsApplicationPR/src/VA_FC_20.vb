@@ -1,6 +1,6 @@
 Friend Class VA_FC_20
 
-    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub VA_FC_20_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

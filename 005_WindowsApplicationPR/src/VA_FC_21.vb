@@ -7,7 +7,7 @@ Friend Class VA_FC_21
     ''' <summary>
     ''' ActCancel_Click: Thoát cửa sổ
     ''' </summary>
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     ''' <summary>

@@ -3,7 +3,7 @@ Imports C1.Win.C1FlexGrid
 Partial Friend Class WA_5208B
 
 #Region "Close"
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 #End Region

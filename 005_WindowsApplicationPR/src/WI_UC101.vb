@@ -9,7 +9,7 @@ Imports C1.Win.C1Ribbon
 ''' </summary>
 Friend Class WI_UC101
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Close()
     End Sub
 

@@ -11,7 +11,7 @@ Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Friend Class WI_WT_7
     Inherits C1RibbonForm
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub WI_WT_7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
