@@ -25,7 +25,9 @@
 //
 // Field: Name (what Sections(...).Fields(name) and Fields(name) find), Text (fixed text, which the
 // code may replace), Value (the Recordset column or property printed; when neither Text nor Value
-// is given and the record has a column called Name, that column), Format (.NET format string),
+// is given and the record has a column called Name, that column; outside the Detail the record is
+// the first one in the Header, the first of the page in the PageHeader, the last in the Footer,
+// none in the PageFooter), Format (.NET format string),
 // Caption (column heading), Width/Height/Left/Top in inches, Align (Left, Center, Right), Bold,
 // Italic, FontName, FontSize, Sum="true" (the column's total in group and report footers),
 // Picture="true" (an image: the value, a picture the code sets through Field.Picture, or a file
@@ -401,6 +403,7 @@ namespace C1.C1Report
         Page page;
         List<Field> columns;
         float[] colX, colW;
+        Func<string, object> pageRecord;
 
         public ReportComposer(C1Report report)
         {
@@ -423,9 +426,6 @@ namespace C1.C1Report
             right = paper.Width - report.Margin;
             LayoutColumns();
 
-            NewPage();
-            DrawSection(report.Sections[SectionTypeEnum.Header]);
-
             // Records in group order (a stable sort keeps their own order within a group).
             IEnumerable<Func<string, object>> ordered = records.Rows;
             foreach (GroupDef g in report.Groups)
@@ -436,6 +436,10 @@ namespace C1.C1Report
                     : ordered.OrderBy(r => r(group.By), ValueComparer.Instance);
             }
             List<Func<string, object>> rows = ordered.ToList();
+
+            pageRecord = rows.FirstOrDefault();
+            NewPage();
+            DrawSection(report.Sections[SectionTypeEnum.Header], pageRecord);
 
             var sums = new decimal[report.Groups.Count + 1, columns.Count];
             object[] current = new object[report.Groups.Count];
@@ -449,6 +453,7 @@ namespace C1.C1Report
                 }
                 if (i > 0)
                     for (int g = report.Groups.Count - 1; g >= changed; g--) GroupFooter(g, sums);
+                pageRecord = row;
                 for (int g = changed; g < report.Groups.Count; g++)
                 {
                     current[g] = row(report.Groups[g].By);
@@ -466,7 +471,7 @@ namespace C1.C1Report
             if (rows.Count > 0)
                 for (int g = report.Groups.Count - 1; g >= 0; g--) GroupFooter(g, sums);
             if (columns.Any(c => c.Sum)) TotalsRow("Total", sums, report.Groups.Count);
-            DrawSection(report.Sections[SectionTypeEnum.Footer]);
+            DrawSection(report.Sections[SectionTypeEnum.Footer], rows.LastOrDefault());
 
             foreach (TextOp op in pageNumberOps) op.Text = string.Format(op.Text, pages.Count);
             return pages;
@@ -504,7 +509,7 @@ namespace C1.C1Report
                 y += h + 4;
             }
             Section header = report.Sections[SectionTypeEnum.PageHeader];
-            if (header.Fields.Count > 0) DrawSection(header);
+            if (header.Fields.Count > 0) DrawSection(header, pageRecord);
             Section footer = report.Sections[SectionTypeEnum.PageFooter];
             float lineHeight = Measure.LineHeight(font);
             if (report.PageNumbers)
@@ -599,12 +604,12 @@ namespace C1.C1Report
             return h;
         }
 
-        void DrawSection(Section s)
+        void DrawSection(Section s, Func<string, object> row)
         {
             if (s.Fields.Count == 0 && s.Height <= 0) return;
-            float h = SectionHeight(s, null);
+            float h = SectionHeight(s, row);
             Space(h);
-            DrawFields(s, null, h);
+            DrawFields(s, row, h);
             y += h;
         }
 
