@@ -192,8 +192,9 @@ namespace WindowsApplication_GL
                 
                 // This can show a modal prompt and dialog while the form is still being
                 // constructed, before it is ever shown.
-                initGLSetup();                                                                      //a new company has no GL setup row and no journals yet
+                initGLSetup();                                                                      //a new company has no GL setup row, journals or year end close yet
                 initJournals();
+                initGLYearEndClose();
                 initCOAs();                                                                         //check and create if necessary the GLCOAGroup
                 setStatusBar();
 

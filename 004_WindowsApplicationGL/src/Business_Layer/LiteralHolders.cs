@@ -72,11 +72,12 @@ namespace WindowsApplication_GL
         public const string refNum = "accountType";
         public const string DeptNum = "departmentID";
         public const string deptDesc = "departmentName";
-        public const string AccountNumber = "AccountNumber";
-        public const string AccountDescription = "AccountName";
-        public const string NameOfDepartment = "Department";
-        public const string JournalID = "JournalID";
-        public const string DropDown = "DropDown";
+        // the GL entry screen's grid columns
+        public const string AccountNumber = "Account #";
+        public const string AccountDescription = "Description";
+        public const string NameOfDepartment = "Dept #";
+        public const string JournalID = "idLedgerDetail";
+        public const string DropDown = "Description";
         // the disclaimer letter
         public const string MINIMA = "";
         public const string LETTER_CURRENT_DATE = "[CURRENT_DATE]";
@@ -427,10 +428,10 @@ namespace WindowsApplication_GL
 
     static class GLConstants
     {
-        public const string Account = "AccountNumber";
-        public const string Description = "AccountName";
+        public const string Account = "Account #";
+        public const string Description = "Description";
         public const string Amount = "Amount";
-        public const string Dept = "Department";
+        public const string Dept = "Dept #";
     }
 
     static class EntriesFromBankStatement

@@ -461,6 +461,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 btnPrintAndSave.Enabled = true;
                 btnSave.Enabled = true;
                 cmbCheckingAccount.Text = mca.bankName;
+                idMainCheckingAccount = mca.id;                                                     //the account the save reads
                 txtCheckNumber.Text = getCheckNumber(mca.lastCheckNumber);
                 // The proposed check number is kept here so later code can tell whether the user
                 // changed it.

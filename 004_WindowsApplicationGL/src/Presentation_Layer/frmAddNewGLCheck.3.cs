@@ -192,17 +192,17 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             for (int z = 1; z <= grd.Rows.Count - 1; z++)
             {
-                if (grd[z, "AccountName"] != null)
+                if (grd[z, "accountName"] != null)
                 {
-                    if (grd[z, "AccountName"].ToString().Contains(" (CR)"))
+                    if (grd[z, "accountName"].ToString().Contains(" (CR)"))
                     {
-                        string s1 = grd[z, "Amount"].ToString();
+                        string s1 = grd[z, "accountAmount"].ToString();
                         // Element [1] of the split is the text after the first '('. An amount
                         // without parentheses leaves only one element and makes this line throw.
                         s = " " + s1.Split(new char[] { '(', ')' })[1];
                     }
                     else
-                        s = grd[z, "Amount"].ToString();
+                        s = grd[z, "accountAmount"].ToString();
                     
                     if(s!=string.Empty)total += Convert.ToDecimal(s);
                 }

@@ -223,18 +223,18 @@ namespace WindowsApplication_GL.Presentation_Layer
             for (int i = 1; i < grd.Rows.Count - 1; i++)
             {
                 ledgerDetail = new LedgerDetailsTable();
-                if (grd[i, "idDepartment"] != null)
+                if (grd[i, "description"] != null)
                 {
-                    if (grd[i, "idDepartment"].ToString() != "")
+                    if (grd[i, "description"].ToString() != "")
                     {
-                        ledgerDetail.idAccount = long.Parse(grd[i, "idDepartment"].ToString());
+                        ledgerDetail.idAccount = long.Parse(grd[i, "description"].ToString());
                     }
                 }
-                if (grd[i, "Amount"] != null)
+                if (grd[i, "accountAmount"] != null)
                 {
-                    if (grd[i, "Amount"].ToString() != "")
+                    if (grd[i, "accountAmount"].ToString() != "")
                     {
-                        tempAmount = grd[i, "Amount"].ToString();
+                        tempAmount = grd[i, "accountAmount"].ToString();
                         // A parenthesized amount is treated as negative, so "(25.00)" becomes
                         // "-25.00" before parsing.
                         if (tempAmount.Contains("("))
@@ -242,30 +242,30 @@ namespace WindowsApplication_GL.Presentation_Layer
                         ledgerDetail.amount = decimal.Parse(tempAmount);
                     }
                 }
-                if (grd[i, "Department"] != null)
+                if (grd[i, "deptDesc"] != null)
                 {
-                    if (grd[i, "Department"].ToString() != "")
+                    if (grd[i, "deptDesc"].ToString() != "")
                     {
-                        ledgerDetail.idDepartment = long.Parse(grd[i, "Department"].ToString());
+                        ledgerDetail.idDepartment = long.Parse(grd[i, "deptDesc"].ToString());
                     }
                 }
-                if (grd[i, "id"] != null)
+                if (grd[i, "ledgerDetailIdCol"] != null)
                 {
                     // The cast needs the cell to hold a boxed long. Any other numeric type throws
                     // InvalidCastException.
-                    ledgerDetail.id = (long)grd[i, "id"];
+                    ledgerDetail.id = (long)grd[i, "ledgerDetailIdCol"];
                 }
                 ledgerDetail.idLedger = idLedger;
                 // The grid's control name decides the credit flag. A grid with any other name
                 // leaves the flag at its default.
                 if (grd.Name == "grdCredit")
-                    ledgerDetail.credit = false;
-                else if (grd.Name == "grdDebit")
                     ledgerDetail.credit = true;
+                else if (grd.Name == "grdDebit")
+                    ledgerDetail.credit = false;
                 // Rows with no account are dropped, whatever amount they hold.
                 if (ledgerDetail.idAccount != 0)
                 {
-                    if (grd[i, "Amount"] != string.Empty || grd[i, "Amount"] != string.Empty)
+                    if (grd[i, "accountAmount"] != string.Empty || grd[i, "accountAmount"] != string.Empty)
                         ledgerDetails.Add(ledgerDetail);
                     else
                     {

@@ -209,7 +209,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 MessageBox.Show("Enter a valid chart of accounts account number (number only).", "Account Number Value Is Incorrect",
                     MessageBoxButtons.OK, MessageBoxIcon.Error);
 
-                grd.Select(grd.Row, grd.Cols["Account"].Index);
+                grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
 
                 return;
             }
@@ -219,10 +219,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (foundAccount != null)
             {
-                grd[grd.Row, "Account"] = foundAccount.accountNumber;
-                grd[grd.Row, "Account Name"] = foundAccount.accountName;
-                grd[grd.Row, "IdAccount"] = foundAccount.id;
-                grd.Select(grd.Row, grd.Cols["Ref"].Index);
+                grd[grd.Row, "accountNumber"] = foundAccount.accountNumber;
+                grd[grd.Row, "accountName"] = foundAccount.accountName;
+                grd[grd.Row, "description"] = foundAccount.id;
+                grd.Select(grd.Row, grd.Cols["accountAmount"].Index);
             }
             else
             {
@@ -257,22 +257,22 @@ namespace WindowsApplication_GL.Presentation_Layer
                         ChartOfAccountsTable justAddedAccount = coas.Find(a => a.accountNumber == accountNumber);
                         if (justAddedAccount != null)
                         {
-                            grd[grd.Row, "Account"] = justAddedAccount.accountNumber;
-                            grd[grd.Row, "Account Name"] = justAddedAccount.accountName;
-                            grd[grd.Row, "IdAccount"] = justAddedAccount.id;
-                            grd.Select(grd.Row, grd.Cols["Ref"].Index);
+                            grd[grd.Row, "accountNumber"] = justAddedAccount.accountNumber;
+                            grd[grd.Row, "accountName"] = justAddedAccount.accountName;
+                            grd[grd.Row, "description"] = justAddedAccount.id;
+                            grd.Select(grd.Row, grd.Cols["accountAmount"].Index);
                         }
                     }
                     else
                     {
-                        grd[grd.Row, "Account"] = string.Empty;
-                        grd.Select(grd.Row, grd.Cols["Account"].Index);
+                        grd[grd.Row, "accountNumber"] = string.Empty;
+                        grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
                     }
                 }
                 else
                 {
-                    grd[grd.Row, "Account"] = string.Empty;
-                    grd.Select(grd.Row, grd.Cols["Account"].Index);
+                    grd[grd.Row, "accountNumber"] = string.Empty;
+                    grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
                 }
             }
         }
@@ -302,10 +302,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             ChartOfAccountsTable foundAccount = coas.Find(a => a.accountName == acctName);
             if (foundAccount != null)
             {
-                grd[grd.Row, "Account Name"] = foundAccount.accountName;
-                grd[grd.Row, "Account"] = foundAccount.accountNumber;
-                grd[grd.Row, "IdAccount"] = foundAccount.id;
-                grd.Select(grd.Row, grd.Cols["Ref"].Index);
+                grd[grd.Row, "accountName"] = foundAccount.accountName;
+                grd[grd.Row, "accountNumber"] = foundAccount.accountNumber;
+                grd[grd.Row, "description"] = foundAccount.id;
+                grd.Select(grd.Row, grd.Cols["accountAmount"].Index);
             }
             else
             {
@@ -333,10 +333,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                         ChartOfAccountsTable justAddedAccount = coas.Find(a => a.accountName == acctName);
                         if (justAddedAccount != null)
                         {
-                            grd[grd.Row, "Account"] = justAddedAccount.accountNumber;
-                            grd[grd.Row, "Account Name"] = justAddedAccount.accountName;
-                            grd[grd.Row, "IdAccount"] = justAddedAccount.id;
-                            grd.Select(grd.Row, grd.Cols["Ref"].Index);
+                            grd[grd.Row, "accountNumber"] = justAddedAccount.accountNumber;
+                            grd[grd.Row, "accountName"] = justAddedAccount.accountName;
+                            grd[grd.Row, "description"] = justAddedAccount.id;
+                            grd.Select(grd.Row, grd.Cols["accountAmount"].Index);
                         }
                     }                   
                 }
@@ -345,7 +345,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // On 'No' only the account combo is cleared and focus goes back to the
                     // description column.
                     cmbAccounts.Text = string.Empty;
-                    grd.Select(grd.Row, grd.Cols["Description"].Index);
+                    grd.Select(grd.Row, grd.Cols["accountName"].Index);
                 }
             }
         }
@@ -357,10 +357,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (department == string.Empty)
             {
-                grd[grd.Row, "Dcode"] = string.Empty;
+                grd[grd.Row, "departmentCode"] = string.Empty;
                 // An empty department is allowed; the code is cleared and the cursor moves to the
                 // IdEntry column of the next row.
-                grd.Select(grd.Row + 1, grd.Cols["IdEntry"].Index);
+                grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
                 return;
             }
 
@@ -368,9 +368,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             MainDepartmentsTable dept = depts.Find(d => d.departmentID == department);
             if (dept != null)
             {
-                grd[grd.Row, "Dcode"] = dept.departmentID;
-                grd[grd.Row, "IdDept"] = dept.id;
-                grd.Select(grd.Row + 1, grd.Cols["IdEntry"].Index);
+                grd[grd.Row, "departmentCode"] = dept.departmentID;
+                grd[grd.Row, "deptDesc"] = dept.id;
+                grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
             }
             else
             {
@@ -399,21 +399,21 @@ namespace WindowsApplication_GL.Presentation_Layer
                         MainDepartmentsTable justAddedDept = depts.Find(d => d.departmentID == department);
                         if (justAddedDept != null)
                         {
-                            grd[grd.Row, "Dcode"] = justAddedDept.departmentID;
-                            grd[grd.Row, "IdDept"] = justAddedDept.id;
-                            grd.Select(grd.Row + 1, grd.Cols["IdEntry"].Index);
+                            grd[grd.Row, "departmentCode"] = justAddedDept.departmentID;
+                            grd[grd.Row, "deptDesc"] = justAddedDept.id;
+                            grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
                         }
                     }
                     else
                     {
-                        grd[grd.Row, "Dcode"] = string.Empty;
-                        grd.Select(grd.Row + 1, grd.Cols["IdEntry"].Index);
+                        grd[grd.Row, "departmentCode"] = string.Empty;
+                        grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
                     }
                 }
                 else
                 {
-                    grd[grd.Row, "Dcode"] = string.Empty;
-                    grd.Select(grd.Row + 1, grd.Cols["IdEntry"].Index);
+                    grd[grd.Row, "departmentCode"] = string.Empty;
+                    grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
                 }
             }
         }

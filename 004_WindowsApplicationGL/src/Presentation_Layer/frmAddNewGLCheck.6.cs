@@ -46,7 +46,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         grd.Focus();
                         // Focus returns to the Amount cell so the user can correct the formula in
                         // place.
-                        grd.Select(grd.Row, grd.Cols["Amount"].Index);
+                        grd.Select(grd.Row, grd.Cols["accountAmount"].Index);
                         return;
                     }
 
@@ -74,9 +74,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Number column; otherwise it stays on this row's Department column.
                 initCmbDept();
                 if (depts.Count == 0)
-                    grd.Select(grd.Row + 1, grd.Cols["Number"].Index);
+                    grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
                 else
-                    grd.Select(grd.Row, grd.Cols["Department"].Index);
+                    grd.Select(grd.Row, grd.Cols["departmentCode"].Index);
             }
         }
         #endregion
@@ -87,19 +87,19 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             C1.Win.C1FlexGrid.C1FlexGrid flexGrid1 = (C1.Win.C1FlexGrid.C1FlexGrid)sender;
 
-            if (flexGrid1.Col == flexGrid1.Cols["Number"].Index)
+            if (flexGrid1.Col == flexGrid1.Cols["accountNumber"].Index)
             {
                 accountColHandler(flexGrid1, this.cmbAccounts.Text);
             }
-            else if (flexGrid1.Col == flexGrid1.Cols["Description"].Index)
+            else if (flexGrid1.Col == flexGrid1.Cols["accountName"].Index)
             {
                 descriptionColHandler(flexGrid1, this.cmbDescription.Text);
             }
-            else if (flexGrid1.Col == flexGrid1.Cols["Amount"].Index)
+            else if (flexGrid1.Col == flexGrid1.Cols["accountAmount"].Index)
             {
                 amountColHandler(flexGrid1);
             }
-            else if (flexGrid1.Col == flexGrid1.Cols["Department"].Index)
+            else if (flexGrid1.Col == flexGrid1.Cols["departmentCode"].Index)
             {
                 deptColHandler(flexGrid1, this.cmbDept.Text);
             }
@@ -108,8 +108,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void grdDebit_Enter(object sender, EventArgs e)
         {
-            grdDebit.Select(grdDebit.Row, grdDebit.Cols["Number"].Index);
-            activeGridCellBackground(grdDebit, grdDebit.Row, grdDebit.Cols["Number"].Index);
+            grdDebit.Select(grdDebit.Row, grdDebit.Cols["accountNumber"].Index);
+            activeGridCellBackground(grdDebit, grdDebit.Row, grdDebit.Cols["accountNumber"].Index);
         }
 
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
@@ -203,9 +203,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             MainDepartmentsTable dept = depts.Find(x => x.departmentID == department);
             if (dept != null)
             {
-                grd[grd.Row, "DepartmentID"] = dept.departmentID;
-                grd[grd.Row, "id"] = dept.id;
-                grd.Select(grd.Row + 1, grd.Cols["Description"].Index);
+                grd[grd.Row, "departmentCode"] = dept.departmentID;
+                grd[grd.Row, "deptDesc"] = dept.id;
+                grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
             }
         }
 
@@ -325,9 +325,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             // new entry, so that row is never validated.
             for (int row = 1; row < grd.Rows.Count - 1; row++)   // last row is empty row
             {
-                if (grd[row, "AcctNumber"] != null)
+                if (grd[row, "accountNumber"] != null)
                 {
-                    validStr = grd[row, "AcctNumber"].ToString();
+                    validStr = grd[row, "accountNumber"].ToString();
                     if (validStr != "")
                     {
                         // "INVALID" is the sentinel returned by parseForValidInput for input it
@@ -339,7 +339,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                             MessageBox.Show("Inputted account number is invalid!", "Invalid Entry", 
                                 MessageBoxButtons.OK, MessageBoxIcon.Hand);
                             grd.Focus();
-                            grd.Select(row, grd.Cols["AcctNumber"].Index);
+                            grd.Select(row, grd.Cols["accountNumber"].Index);
                             return true;
                         }
                         
@@ -349,15 +349,15 @@ namespace WindowsApplication_GL.Presentation_Layer
                             MessageBox.Show("Account number does not exist on Setup > Chart of Accounts!", "Invalid Entry", 
                                 MessageBoxButtons.OK, MessageBoxIcon.Hand);
                             grd.Focus();
-                            grd.Select(row, grd.Cols["AcctNumber"].Index);
+                            grd.Select(row, grd.Cols["accountNumber"].Index);
                             return true;
                         }
                     }
                 }
 
-                if (grd[row, "Amount"] != null)
+                if (grd[row, "accountAmount"] != null)
                 {
-                    validStr = grd[row, "Amount"].ToString();
+                    validStr = grd[row, "accountAmount"].ToString();
                     if (validStr != "")
                     {
                         // Amounts are normalised with formatValidInput before parsing, the same
@@ -369,7 +369,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                             MessageBox.Show("Inputted amount is invalid!", "Invalid Entry", 
                                 MessageBoxButtons.OK, MessageBoxIcon.Hand);
                             grd.Focus();
-                            grd.Select(row, grd.Cols["Amount"].Index);
+                            grd.Select(row, grd.Cols["accountAmount"].Index);
                             return true;
                         }
                     }
@@ -387,11 +387,11 @@ namespace WindowsApplication_GL.Presentation_Layer
         private string checkRowCol(C1.Win.C1FlexGrid.C1FlexGrid grd, int row)
         {
             string cellInfo = "Normal";
-            if (grd[row, "AcctNumber"] == null || grd[row, "AcctNumber"].Equals(""))
+            if (grd[row, "accountNumber"] == null || grd[row, "accountNumber"].Equals(""))
             {
                 cellInfo = "MissingAcctNumber";
             }
-            else if (grd[row, "Amount"] == null || grd[row, "Amount"].Equals(""))
+            else if (grd[row, "accountAmount"] == null || grd[row, "accountAmount"].Equals(""))
             {
                 cellInfo = "MissingAmount";
             }
@@ -435,8 +435,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     "Missing/Incomplete Entries", 
                     MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 grd.Focus();
-                grd.Select(row, grd.Cols["Number"].Index);
-                activeGridCellBackground(grd, row, grd.Cols["Number"].Index);
+                grd.Select(row, grd.Cols["accountNumber"].Index);
+                activeGridCellBackground(grd, row, grd.Cols["accountNumber"].Index);
                 return true;
             }
             else if (cellInfo.Equals("MissingAmount"))
@@ -445,8 +445,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     "Missing/Incomplete Entries", 
                     MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 grd.Focus();
-                grd.Select(row, grd.Cols["Amount"].Index);
-                activeGridCellBackground(grd, row, grd.Cols["Amount"].Index);
+                grd.Select(row, grd.Cols["accountAmount"].Index);
+                activeGridCellBackground(grd, row, grd.Cols["accountAmount"].Index);
                 return true;
             }
             return false;
@@ -472,8 +472,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                             "No Transaction", 
                             MessageBoxButtons.OK, MessageBoxIcon.Hand);
                         grd.Focus();
-                        grd.Select(row, grd.Cols["Number"].Index);
-                        activeGridCellBackground(grd, row, grd.Cols["Number"].Index);
+                        grd.Select(row, grd.Cols["accountNumber"].Index);
+                        activeGridCellBackground(grd, row, grd.Cols["accountNumber"].Index);
                         return true;
                     }
                 }

@@ -9,7 +9,7 @@ namespace WindowsApplication_GL.Presentation_Layer
     {
         const string debitDebit = "accountNumber";
         const string debitDescription = "accountName";
-        const string debitAmount = "amount";
+        const string debitAmount = "accountAmount";
         const string debitDepartment = "departmentCode";
 
         const string issueDateBeforeMessage = "The check date is before the date of the last check. Do you want to continue?";

@@ -142,6 +142,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
 
                 cmbCheckingAccount.Text = mainCheckingAccounts[0].bankName;
+                idMainCheckingAccount = mainCheckingAccounts[0].id;
                 txtCheckNumber.Text = getCheckNumber(mainCheckingAccounts[0].lastCheckNumber);
                 // Keeps the suggested number so a later edit of the cheque number can be compared
                 // against it.
@@ -195,6 +196,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             });
 
             cmbCheckingAccount.Text = mainCheckingAccount.bankName;
+            idMainCheckingAccount = mainCheckingAccount.id;
             cmbCheckingAccount.Focus();
             dateEditCheckDate.Value = ledger.entryDate;
             txtCheckNumber.Text = ledger.checkNumber;

@@ -24,6 +24,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The id column must stay in the data source for ValueMember but is hidden from the
             // drop-down.
             cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
             cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = AlignHorzEnum.General;
             cmbDept.ValueMember = "id";
             cmbDept.DisplayMember = "departmentID";
@@ -48,23 +50,26 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (vendors.Count == 0) { return; }
             cmbVendorCode.DataSource = vendors;
             cmbVendorCode.BackColor = Color.White;
+            cmbVendorCode.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
             cmbVendorCode.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorName"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorAddress"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorContactNumber"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorEmailAddress"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorContactPerson"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorBank"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorOffice"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorBankAccountNumber"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorFaxNumber"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["changeDate"].Visible = false;
             cmbVendorCode.ValueMember = "id";
-            cmbVendorCode.DisplayMember = "vendorCode";
+            cmbVendorCode.DisplayMember = "vendorID";
             cmbVendorCode.ColumnHeaders = false;
             cmbVendorCode.ExtendRightColumn = true;
-            int w1 = getDropDownWidthCol1(cmbVendorCode, "vendorCode");
+            int w1 = getDropDownWidthCol1(cmbVendorCode, "vendorID");
             int w2 = getDropDownWidthCol2(cmbVendorCode, "vendorName");
-            cmbVendorCode.Splits[0].DisplayColumns["vendorCode"].Width = w1;
+            cmbVendorCode.Splits[0].DisplayColumns["vendorID"].Width = w1;
             cmbVendorCode.Splits[0].DisplayColumns["vendorName"].Width = w2;
             cmbVendorCode.DropDownWidth = w1 + w2;
         }
@@ -75,17 +80,20 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (vendors.Count == 0) { return; }
             cmbVendorName.DataSource = vendors;
             cmbVendorName.BackColor = Color.White;
+            cmbVendorName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["vendorID"].Visible = false;
             cmbVendorName.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorCode"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorAddress"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorContactNumber"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorEmailAddress"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorContactPerson"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorBank"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorOffice"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorBankAccountNumber"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorFaxNumber"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorCode"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["changeDate"].Visible = false;
             cmbVendorName.ValueMember = "id";
             cmbVendorName.DisplayMember = "vendorName";
             cmbVendorName.ColumnHeaders = false;
@@ -101,15 +109,15 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             journals = glc.populateJournal();
             cmbJournal.DataSource = journals;
-            cmbJournal.Splits[0].DisplayColumns["Id"].Visible = false;
-            cmbJournal.ValueMember = "Id";
-            cmbJournal.DisplayMember = "JournalCode";
+            cmbJournal.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbJournal.ValueMember = "id";
+            cmbJournal.DisplayMember = "journalID";
             cmbJournal.ColumnHeaders = false;
             cmbJournal.ExtendRightColumn = true;
-            int w1 = getDropDownWidthCol1(cmbJournal, "JournalCode");
-            int w2 = getDropDownWidthCol2(cmbJournal, "Journal");
-            cmbJournal.Splits[0].DisplayColumns["JournalCode"].Width = w1;
-            cmbJournal.Splits[0].DisplayColumns["Journal"].Width = w2;
+            int w1 = getDropDownWidthCol1(cmbJournal, "journalID");
+            int w2 = getDropDownWidthCol2(cmbJournal, "journalName");
+            cmbJournal.Splits[0].DisplayColumns["journalID"].Width = w1;
+            cmbJournal.Splits[0].DisplayColumns["journalName"].Width = w2;
             cmbJournal.DropDownWidth = w1 + w2;
         }
         /// <summary>
@@ -180,7 +188,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (isConverted == false) //invalid account number is entered
             {
                 MessageBox.Show("This account is not Validly Inputted \n\n Please Input a valid validly inputted account number", "#ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error);
-                grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
+                grd.Select(grd.Row, grd.Cols["Account #"].Index);
             }
             else
             {
@@ -189,10 +197,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 ChartOfAccountsTable row = coas.Find(x => x.accountNumber == accountNumber);
                 if (row != null) //row exist
                 {
-                    grd[grd.Row, "accountNumber"] = row.accountNumber;
-                    grd[grd.Row, "accountName"] = row.accountName;
-                    grd[grd.Row, "accountId"] = row.id;
-                    grd.Select(grd.Row, grd.Cols["department"].Index);
+                    grd[grd.Row, "Account #"] = row.accountNumber;
+                    grd[grd.Row, "Description"] = row.accountName;
+                    grd[grd.Row, "idAccount"] = row.id;
+                    grd.Select(grd.Row, grd.Cols["Dept #"].Index);
 
                 }
                 else //row is new
@@ -222,23 +230,23 @@ namespace WindowsApplication_GL.Presentation_Layer
                             // found and the row is left unchanged.
                             if (r != null)
                             {
-                                grd[grd.Row, "accountNumber"] = r.accountNumber;
-                                grd[grd.Row, "accountName"] = r.accountName;
-                                grd[grd.Row, "accountId"] = r.id;
-                                grd.Select(grd.Row, grd.Cols["department"].Index);
+                                grd[grd.Row, "Account #"] = r.accountNumber;
+                                grd[grd.Row, "Description"] = r.accountName;
+                                grd[grd.Row, "idAccount"] = r.id;
+                                grd.Select(grd.Row, grd.Cols["Dept #"].Index);
                             }
                         }
                         else
                         {
                             //reset grid to blank
-                            grd[grd.Row, "accountNumber"] = string.Empty;
-                            grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
+                            grd[grd.Row, "Account #"] = string.Empty;
+                            grd.Select(grd.Row, grd.Cols["Account #"].Index);
                         }
                     }
                     else
                     {
-                        grd[grd.Row, "accountNumber"] = string.Empty;
-                        grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
+                        grd[grd.Row, "Account #"] = string.Empty;
+                        grd.Select(grd.Row, grd.Cols["Account #"].Index);
                     }
                 } //end row is new
             }//end else
@@ -278,10 +286,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             ChartOfAccountsTable row = coas.Find(x => x.accountName == acctName);
             if (row != null) //account name was found
             {
-                grd[grd.Row, "accountName"] = row.accountName;
-                grd[grd.Row, "accountNumber"] = row.accountNumber;
-                grd[grd.Row, "accountId"] = row.id;
-                grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
+                grd[grd.Row, "Description"] = row.accountName;
+                grd[grd.Row, "Account #"] = row.accountNumber;
+                grd[grd.Row, "idAccount"] = row.id;
+                grd.Select(grd.Row, grd.Cols["Account #"].Index);
             }
             else //account name was not found
             {
@@ -301,10 +309,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                         ChartOfAccountsTable r = coas.Find(x => x.accountName == acctName);
                         if (r != null)
                         {
-                            grd[grd.Row, "accountNumber"] = r.accountNumber; ;
-                            grd[grd.Row, "accountName"] = r.accountName;
-                            grd[grd.Row, "accountId"] = r.id;
-                            grd.Select(grd.Row, grd.Cols["accountNumber"].Index);
+                            grd[grd.Row, "Account #"] = r.accountNumber; ;
+                            grd[grd.Row, "Description"] = r.accountName;
+                            grd[grd.Row, "idAccount"] = r.id;
+                            grd.Select(grd.Row, grd.Cols["Account #"].Index);
                         }
                     }
                 }
@@ -313,7 +321,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // On No, the description combo is cleared and focus skips to the debit amount;
                     // the grid cells keep what was typed.
                     cmbAccounts.Text = string.Empty;
-                    grd.Select(grd.Row, grd.Cols["debitAmount"].Index);
+                    grd.Select(grd.Row, grd.Cols["Amount"].Index);
                 }
             }
         }//end descriptionColHandler
@@ -334,8 +342,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             departmentRow = depts.Find(x => x.departmentID == department);
             if (departmentRow != null)
             {
-                grd[grd.Row, "department"] = departmentRow.departmentID;
-                grd[grd.Row, "departmentId"] = departmentRow.id;
+                grd[grd.Row, "Dept #"] = departmentRow.departmentID;
+                grd[grd.Row, "idDept"] = departmentRow.id;
                 if (grd.Name.Equals("grdCredit")) //Credit Grid
                 {
                     //get total credit grid amount
@@ -350,13 +358,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                         //create new row and focus to it
                         EnsureSingleNewRowCredit();
                         // Assumes the ensured new row sits right below the current row.
-                        grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
+                        grd.Select(grd.Row + 1, grd.Cols["Account #"].Index);
                     }
                 }
                 else //debit grid
                 {
                     EnsureSingleNewRowDebit();
-                    grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
+                    grd.Select(grd.Row + 1, grd.Cols["Account #"].Index);
                 }
             }
             else //new
@@ -374,13 +382,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         //create new row and focus to it
                         EnsureSingleNewRowCredit();
-                        grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
+                        grd.Select(grd.Row + 1, grd.Cols["Account #"].Index);
                     }
                 }
                 else //debit grid
                 {
                     EnsureSingleNewRowDebit();
-                    grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index);
+                    grd.Select(grd.Row + 1, grd.Cols["Account #"].Index);
                 }
             }
         }

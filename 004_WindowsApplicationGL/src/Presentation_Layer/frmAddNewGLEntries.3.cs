@@ -26,8 +26,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (dept != null)
             {
                 grd.Rows.Add();
-                grd[grd.Row, "Account#"] = dept.departmentID;
-                grd[grd.Row, "GLAccountID"] = dept.id;
+                grd[grd.Row, "Account #"] = dept.departmentID;
+                grd[grd.Row, "idAccount"] = dept.id;
                 grd.Select(grd.Row + 1, grd.Cols["Amount"].Index);
             }
         }
@@ -46,7 +46,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (department == string.Empty)
             {
                
-                grd[grd.Row, "Account#"] = string.Empty;
+                grd[grd.Row, "Account #"] = string.Empty;
 
                 
 
@@ -88,8 +88,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                                                      { return dpt.departmentID == department; });
                 if (dept != null)
                 {
-                    grd[grd.Row, "Account#"] = dept.departmentID;
-                    grd[grd.Row, "GLAccountID"] = dept.id;
+                    grd[grd.Row, "Account #"] = dept.departmentID;
+                    grd[grd.Row, "idAccount"] = dept.id;
 
 
                     if (grd.Name.Equals("grdCredit") == true)
@@ -136,8 +136,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                                                       { return dpt.departmentID == department; });
                             if (dept1 != null)
                             {
-                                grd[grd.Row, "Account#"] = dept1.departmentID;
-                                grd[grd.Row, "GLAccountID"] = dept1.id;
+                                grd[grd.Row, "Account #"] = dept1.departmentID;
+                                grd[grd.Row, "idAccount"] = dept1.id;
 
 
                                 if (grd.Name.Equals("grdCredit") == true)
@@ -169,7 +169,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         {
                             // When the create dialog is cancelled, the account cell is cleared but
                             // focus still advances, as in the No branch.
-                            grd[grd.Row, "Account#"] = string.Empty;
+                            grd[grd.Row, "Account #"] = string.Empty;
 
 
                             if (grd.Name.Equals("grdCredit") == true)
@@ -198,7 +198,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     }
                     else
                     {
-                        grd[grd.Row, "Account#"] = string.Empty;
+                        grd[grd.Row, "Account #"] = string.Empty;
 
                         if (grd.Name.Equals("grdCredit") == true)
                         {
@@ -235,11 +235,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             initCmbDept();
             if (department == string.Empty)
             {
-                grd[grd.Row, "Account#"] = string.Empty;
+                grd[grd.Row, "Account #"] = string.Empty;
                 // Adds a row only when the current row is the last one, so Row + 1 is always a
                 // valid target.
                 if (grd.Rows.Count == grd.Row + 1) grd.Rows.Add();
-                grd.Select(grd.Row + 1, grd.Cols["GLAccountID"].Index);
+                grd.Select(grd.Row + 1, grd.Cols["idAccount"].Index);
             }
             else
             {
@@ -247,9 +247,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                                                      { return dpt.departmentID == department; });
                 if (dept != null)
                 {
-                    grd[grd.Row, "Account#"] = dept.departmentID;
-                    grd[grd.Row, "GLAccountID"] = dept.id;
-                    grd.Select(grd.Row + 1, grd.Cols["GLAccountID"].Index);
+                    grd[grd.Row, "Account #"] = dept.departmentID;
+                    grd[grd.Row, "idAccount"] = dept.id;
+                    grd.Select(grd.Row + 1, grd.Cols["idAccount"].Index);
                 }
                 else
                 {
@@ -266,21 +266,21 @@ namespace WindowsApplication_GL.Presentation_Layer
                                                       { return dpt.departmentID == department; });
                             if (dept1 != null)
                             {
-                                grd[grd.Row, "Account#"] = dept1.departmentID;
-                                grd[grd.Row, "GLAccountID"] = dept1.id;
-                                grd.Select(grd.Row + 1, grd.Cols["GLAccountID"].Index);
+                                grd[grd.Row, "Account #"] = dept1.departmentID;
+                                grd[grd.Row, "idAccount"] = dept1.id;
+                                grd.Select(grd.Row + 1, grd.Cols["idAccount"].Index);
                             }
                         }
                         else
                         {
-                            grd[grd.Row, "Account#"] = string.Empty;
-                            grd.Select(grd.Row + 1, grd.Cols["GLAccountID"].Index);
+                            grd[grd.Row, "Account #"] = string.Empty;
+                            grd.Select(grd.Row + 1, grd.Cols["idAccount"].Index);
                         }
                     }
                     else
                     {
-                        grd[grd.Row, "Account#"] = string.Empty;
-                        grd.Select(grd.Row + 1, grd.Cols["GLAccountID"].Index);
+                        grd[grd.Row, "Account #"] = string.Empty;
+                        grd.Select(grd.Row + 1, grd.Cols["idAccount"].Index);
                     }
                 }
             }
@@ -381,9 +381,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                   // next row. Otherwise focus stays on this row's Account# column.
                   initCmbDept();
                   if (depts.Count == 0)
-                      grd.Select(grd.Row + 1, grd.Cols["GLAccountID"].Index);
+                      grd.Select(grd.Row + 1, grd.Cols["idAccount"].Index);
                   else
-                      grd.Select(grd.Row, grd.Cols["Account#"].Index);
+                      grd.Select(grd.Row, grd.Cols["Account #"].Index);
               }
         }
         /// <summary>
@@ -435,9 +435,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 initCmbDept();
                 if (depts.Count == 0)
-                    grd.Select(grd.Row + 1, grd.Cols["GLAccountID"].Index);
+                    grd.Select(grd.Row + 1, grd.Cols["idAccount"].Index);
                 else
-                    grd.Select(grd.Row, grd.Cols["Account#"].Index);
+                    grd.Select(grd.Row, grd.Cols["Account #"].Index);
             }
         }
     }

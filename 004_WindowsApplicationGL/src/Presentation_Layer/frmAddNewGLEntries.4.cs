@@ -31,7 +31,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // parse shows a warning and puts focus back in the amount column without
                     // changing the totals.
                     try { strNumVal = dtFormula.Compute(EditText, string.Empty); }
-                    catch (Exception) { MessageBox.Show("check input", "Let's Keep It Real", MessageBoxButtons.OK, MessageBoxIcon.Warning); grd.Focus(); grd.Select(grd.Row, grd.Cols["colAmount"].Index); return; }
+                    catch (Exception) { MessageBox.Show("check input", "Let's Keep It Real", MessageBoxButtons.OK, MessageBoxIcon.Warning); grd.Focus(); grd.Select(grd.Row, grd.Cols["Amount"].Index); return; }
                     // The computed result goes through TryParse before Parse. A result that
                     // TryParse rejects becomes "0", so the stored amount is 0.00 and no exception
                     // is raised.
@@ -84,17 +84,17 @@ namespace WindowsApplication_GL.Presentation_Layer
                         }
                         else{
                             EnsureSingleNewRowCredit();
-                            grd.Select(grd.Row + 1, grd.Cols["cmbChartOfAccountsCredit"].Index);
+                            grd.Select(grd.Row + 1, grd.Cols["Account #"].Index);
                         }
                     }
                     else
                     {
                         EnsureSingleNewRowDebit();
-                        grd.Select(grd.Row + 1, grd.Cols["cmbChartOfAccountsDebit"].Index);
+                        grd.Select(grd.Row + 1, grd.Cols["Account #"].Index);
                     }
                 }
                 else
-                        grd.Select(grd.Row, grd.Cols["colDepartment"].Index);
+                        grd.Select(grd.Row, grd.Cols["Dept #"].Index);
             }
         }
 
@@ -383,18 +383,18 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             for (int i = 1; i <= grd.Rows.Count - 1; i++)
             {
-                if (grd[i, "colAmount"] != null) {
-                    if (grd[i, "colAmount"].ToString().Contains("Hours"))
+                if (grd[i, "Amount"] != null) {
+                    if (grd[i, "Amount"].ToString().Contains("Hours"))
                     {
                         //Hack the flexgrid cell which may hold a total number and a logged time which needs parsing
-                        string strTest = grd[i, "colAmount"].ToString();
+                        string strTest = grd[i, "Amount"].ToString();
                         // A cell holding "Hours" keeps its amount inside parentheses. "0.00" is
                         // put in front of the text between the first '(' and ')'. A cell with
                         // "Hours" but no '(' throws IndexOutOfRange.
                         strVal = "0.00" + strTest.Split(new char[] { '(', ')' })[1];
                     }
                     else
-                        strVal = grd[i, "colAmount"].ToString();
+                        strVal = grd[i, "Amount"].ToString();
 
                     if (strVal != string.Empty) total += Convert.ToDecimal(strVal);
                 }
@@ -445,22 +445,22 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             for (int i = 1; i < rowCount; i++)
             {
-                this.grdDebit[i, "cmbChartOfAccountsDebit"] = string.Empty;
-                this.grdDebit[i, "cmbChartOfAccountsDebit_tb"] = string.Empty;
-                this.grdDebit[i, "colAmount"] = string.Empty;
-                this.grdDebit[i, "colDepartment"] = string.Empty;
-                this.grdDebit[i, "colDepartment_tb"] = string.Empty;
+                this.grdDebit[i, "Account #"] = string.Empty;
+                this.grdDebit[i, "Description"] = string.Empty;
+                this.grdDebit[i, "Amount"] = string.Empty;
+                this.grdDebit[i, "Dept #"] = string.Empty;
+                this.grdDebit[i, "idDept"] = string.Empty;
             }
 
             rowCount = this.grdCredit.Rows.Count;
 
             for (int i = 1; i < rowCount; i++)
             {
-                this.grdCredit[i, "cmbChartOfAccountsCredit"] = string.Empty;
-                this.grdCredit[i, "cmbChartOfAccountsCredit_tb"] = string.Empty;
-                this.grdCredit[i, "colAmountCredit"] = string.Empty;
-                this.grdCredit[i, "colDepartmentCredit"] = string.Empty;
-                this.grdCredit[i, "colDepartmentCredit_tb"] = string.Empty;
+                this.grdCredit[i, "Account #"] = string.Empty;
+                this.grdCredit[i, "Description"] = string.Empty;
+                this.grdCredit[i, "Amount"] = string.Empty;
+                this.grdCredit[i, "Dept #"] = string.Empty;
+                this.grdCredit[i, "idDept"] = string.Empty;
             }
 
             this.txtCreditTotalAmount.Text = "0.00";
@@ -495,18 +495,18 @@ namespace WindowsApplication_GL.Presentation_Layer
                         if (coa != null)
                         {
                             if (i > 1) this.grdDebit.Rows.Add();
-                            this.grdDebit[i, "cmbChartOfAccountsDebit"] = coa.accountNumber.ToString();
-                            this.grdDebit[i, "cmbChartOfAccountsDebit_tb"] = coa.accountName.ToString();
-                            this.grdDebit[i, "colAmount"] = vendorDetail.amount.ToString("N2");
+                            this.grdDebit[i, "Account #"] = coa.accountNumber.ToString();
+                            this.grdDebit[i, "Description"] = coa.accountName.ToString();
+                            this.grdDebit[i, "Amount"] = vendorDetail.amount.ToString("N2");
                             dp = depts.Find(dpr => dpr.id.Equals(vendorDetail.departmentID));
                             if (dp != null)
                             {
-                                this.grdDebit[i, "colDepartment"] = dp.departmentID.ToString();
+                                this.grdDebit[i, "Dept #"] = dp.departmentID.ToString();
                                 // The _tb column gets the raw departmentID from the detail. The
                                 // visible column shows the department's own departmentID.
-                                this.grdDebit[i, "colDepartment_tb"] = vendorDetail.departmentID.ToString();
+                                this.grdDebit[i, "idDept"] = vendorDetail.departmentID.ToString();
                             }
-                            this.grdDebit[i, "chartOfAccountsId"] = vendorDetail.chartOfAccountsId.ToString();
+                            this.grdDebit[i, "idAccount"] = vendorDetail.chartOfAccountsId.ToString();
                             i++;
                         }
                     }
@@ -530,16 +530,16 @@ namespace WindowsApplication_GL.Presentation_Layer
                         if (coa != null)
                         {
                             if (i > 1) this.grdCredit.Rows.Add();
-                            this.grdCredit[i, "cmbChartOfAccountsCredit"] = coa.accountNumber.ToString();
-                            this.grdCredit[i, "cmbChartOfAccountsCredit_tb"] = coa.accountName.ToString();
-                            this.grdCredit[i, "colAmountCredit"] = vendorDetail.amount.ToString("N2");
+                            this.grdCredit[i, "Account #"] = coa.accountNumber.ToString();
+                            this.grdCredit[i, "Description"] = coa.accountName.ToString();
+                            this.grdCredit[i, "Amount"] = vendorDetail.amount.ToString("N2");
                             dp = depts.Find(dpr => dpr.id.Equals(vendorDetail.departmentID));
                             if (dp != null)
                             {
-                                this.grdCredit[i, "colDepartmentCredit"] = dp.departmentID.ToString();
-                                this.grdCredit[i, "colDepartmentCredit_tb"] = vendorDetail.departmentID.ToString();
+                                this.grdCredit[i, "Dept #"] = dp.departmentID.ToString();
+                                this.grdCredit[i, "idDept"] = vendorDetail.departmentID.ToString();
                             }
-                            this.grdCredit[i, "chartOfAccountsIdCredit"] = vendorDetail.chartOfAccountsId.ToString();
+                            this.grdCredit[i, "idAccount"] = vendorDetail.chartOfAccountsId.ToString();
                             i++;
                         }
                     }

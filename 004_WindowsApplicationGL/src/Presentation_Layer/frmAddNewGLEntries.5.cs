@@ -246,9 +246,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 		// Example: close date 2023-06-30 gives a start of 2022-07-01 and a prior year start of
 		// 2021-07-01.
 		int lastclosedmonth = glYearEndClose.date.Value.Month + 1;
-		// A December close gives 13 here; the check above catches only 12, so November closes map
-		// to January and December closes throw in the DateTime constructor.
-		if (lastclosedmonth == 12) lastclosedmonth = 1;
+		// A December close gives 13 here, which is January.
+		if (lastclosedmonth == 13) lastclosedmonth = 1;
 		DateTime? currentbusinessyearstart = new DateTime(glYearEndClose.date.Value.Year - 1, lastclosedmonth, 1);
 		DateTime? lastbusinessyearstart = new DateTime(currentbusinessyearstart.Value.Year - 1, currentbusinessyearstart.Value.Month, 1);
 		// A close date of February 29 throws here, because the year before has no such day.
@@ -418,7 +417,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		{
 		int startmonth=Int32.Parse(glSetup.businessYearEnd);
 		int lastclosedmonth = glYearEndClose.date.Value.Month + 1;
-		if (lastclosedmonth == 12) lastclosedmonth = 1;
+		if (lastclosedmonth == 13) lastclosedmonth = 1;
 		DateTime? currentbusinessyearstart =new DateTime(glYearEndClose.date.Value.Year-1,lastclosedmonth,1);
 		DateTime? lastbusinessyearstart =new DateTime(currentbusinessyearstart.Value.Year-1,currentbusinessyearstart.Value.Month,1);
 		DateTime? date=new DateTime(glYearEndClose.date.Value.Year-1,glYearEndClose.date.Value.Month , glYearEndClose.date.Value.Day);

@@ -27,10 +27,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     if (IsRowEmptyDebit(row) == false)
                     {
-                        grdDebit[row, "12"] = "";
+                        grdDebit[row, "Amount"] = "";
                     }
                 }
-                grdDebit.Select(1, grdDebit.Cols["Account"].Index);
+                grdDebit.Select(1, grdDebit.Cols["Account #"].Index);
             }
             else
             {
@@ -45,10 +45,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     if (IsRowEmptyCredit(row) == false)
                     {
-                        grdCredit[row, "12"] = "";
+                        grdCredit[row, "Amount"] = "";
                     }
                 }
-                grdCredit.Select(1, grdCredit.Cols["Account"].Index);
+                grdCredit.Select(1, grdCredit.Cols["Account #"].Index);
                 
             }
             else
@@ -454,9 +454,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             // only rows 1 to 3 are validated.
             for (int row = 1; row < grd.Rows.Count - 1; row++)
             {
-                if (grd[row, "Account"] != null)
+                if (grd[row, "Account #"] != null)
                 {
-                    validStr = grd[row, "Account"].ToString();
+                    validStr = grd[row, "Account #"].ToString();
                     if (validStr != "")
                     {
                         validStr = parseForValidInput(validStr);
@@ -468,7 +468,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                                 "Press the Escape to restart the Account input process", "Input Error",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error);
                             grd.Focus();
-                            grd.Select(row, grd.Cols["Account"].Index);
+                            grd.Select(row, grd.Cols["Account #"].Index);
                             return true;
                         }
                         // The account must exactly match an AccountNumber in the loaded chart of
@@ -480,15 +480,15 @@ namespace WindowsApplication_GL.Presentation_Layer
                                  "database.\n\nPlease press the F7 key to start the account input process again.", "Input Error",
                                  MessageBoxButtons.OK, MessageBoxIcon.Error);
                             grd.Focus();
-                            grd.Select(row, grd.Cols["Account"].Index);
+                            grd.Select(row, grd.Cols["Account #"].Index);
                             return true;
                         }
                     }
                 }
 
-                if (grd[row, "Department"] != null)
+                if (grd[row, "Dept #"] != null)
                 {
-                    validStr = grd[row, "Department"].ToString();
+                    validStr = grd[row, "Dept #"].ToString();
                     if (validStr != "")
                     {
 
@@ -502,7 +502,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                                  "Press the Escape to restart the dept.  Acct. input process.", "Input Error",
                                  MessageBoxButtons.OK, MessageBoxIcon.Error);
                             grd.Focus();
-                            grd.Select(row, grd.Cols["Department"].Index);
+                            grd.Select(row, grd.Cols["Dept #"].Index);
                             return true;
                         }
                     }
@@ -540,7 +540,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Account is checked first, so a row missing both account and amount is reported as an
             // invalid account.
-            if ((grd[row, "Account"] == null) || (grd[row, "Account"].Equals("")))
+            if ((grd[row, "Account #"] == null) || (grd[row, "Account #"].Equals("")))
             {
                 retVal = "invalid account";
             }
@@ -569,8 +569,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                             "grid ...", "Input Error",
                              MessageBoxButtons.OK, MessageBoxIcon.Error);
                         grd.Focus();
-                        grd.Select(row, grd.Cols["Account"].Index);
-                        activeGridCellBackground(grd, row, grd.Cols["Account"].Index);
+                        grd.Select(row, grd.Cols["Account #"].Index);
+                        activeGridCellBackground(grd, row, grd.Cols["Account #"].Index);
                         return true;
                     }
                     continue;
@@ -599,8 +599,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                         "Press the Escape to reedit this cell", "Input Error",
                         MessageBoxButtons.OK, MessageBoxIcon.Error);
                 grd.Focus();
-                grd.Select(row, grd.Cols["Account"].Index);
-                activeGridCellBackground(grd, row, grd.Cols["Account"].Index);
+                grd.Select(row, grd.Cols["Account #"].Index);
+                activeGridCellBackground(grd, row, grd.Cols["Account #"].Index);
                 return true;
             }
             else

@@ -11,16 +11,16 @@ namespace WindowsApplication_GL.Presentation_Layer
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] private void formClosed()
         {
             cmbAccountCurrentPosition = 0;
-            if ((Application.OpenForms["frmGLEntry"] as
+            if ((Application.OpenForms["frmGLEntries"] as
                 frmGLEntries).searchWindow())
             {
-                (Application.OpenForms["frmGLEntry"] as
+                (Application.OpenForms["frmGLEntries"] as
                     frmGLEntries).reloadFilterGrid();
             }
             else
             {
-                if (Application.OpenForms["frmGLEntry"] != null)
-                    (Application.OpenForms["frmGLEntry"] as frmGLEntries).selectedDatesforGrdGLEntries();
+                if (Application.OpenForms["frmGLEntries"] != null)
+                    (Application.OpenForms["frmGLEntries"] as frmGLEntries).selectedDatesforGrdGLEntries();
             }
         }
 

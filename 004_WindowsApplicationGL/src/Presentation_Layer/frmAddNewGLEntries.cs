@@ -450,10 +450,11 @@ namespace WindowsApplication_GL.Presentation_Layer
       cmbAccounts.DataSource = coas;
 
       cmbAccounts.Splits[0].DisplayColumns["id"].Visible = false;
-      cmbAccounts.Splits[0].DisplayColumns["isBankAccount"].Visible = false;           
-      cmbAccounts.Splits[0].DisplayColumns["accountName"].Visible = false;
-      cmbAccounts.Splits[0].DisplayColumns["bankAccountNumber"].Visible = false;
-      cmbAccounts.Splits[0].DisplayColumns["idGLType"].Visible = false;
+      cmbAccounts.Splits[0].DisplayColumns["idGroup"].Visible = false;
+      cmbAccounts.Splits[0].DisplayColumns["accountActive"].Visible = false;
+      cmbAccounts.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+      cmbAccounts.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+      cmbAccounts.Splits[0].DisplayColumns["accountType"].Visible = false;
 
       //Align Account Numbers
       cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment 
@@ -467,8 +468,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
       // Column widths are measured from the data, and the drop-down is as wide as both columns
       // together.
-      int w1 = getDropDownWidthCol1(cmbAccounts, "AccountNumber");
-      int w2 = getDropDownWidthCol2(cmbAccounts, "Account Name");
+      int w1 = getDropDownWidthCol1(cmbAccounts, "accountNumber");
+      int w2 = getDropDownWidthCol2(cmbAccounts, "accountName");
 
       //Set the Width for the Columns acordingly
       cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Width = w1;
@@ -491,10 +492,11 @@ namespace WindowsApplication_GL.Presentation_Layer
       cmbDescription.DataSource = coasAcctName;
 
       cmbDescription.Splits[0].DisplayColumns["id"].Visible = false;
-      cmbDescription.Splits[0].DisplayColumns["isBankAccount"].Visible = false;
+      cmbDescription.Splits[0].DisplayColumns["idGroup"].Visible = false;
+      cmbDescription.Splits[0].DisplayColumns["accountActive"].Visible = false;
       cmbDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-      cmbDescription.Splits[0].DisplayColumns["bankAccountNumber"].Visible = false;
-      cmbDescription.Splits[0].DisplayColumns["idGLType"].Visible = false;
+      cmbDescription.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+      cmbDescription.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
       cmbDescription.Splits[0].DisplayColumns["accountType"].Visible = false;
 
       //Align Account Names
@@ -507,7 +509,7 @@ namespace WindowsApplication_GL.Presentation_Layer
       cmbDescription.ColumnHeaders = false;
       cmbDescription.ExtendRightColumn = true;
 
-      int w2 = getDropDownWidthCol2(cmbDescription, "Account Name");
+      int w2 = getDropDownWidthCol2(cmbDescription, "accountName");
 
       //Set the Width for the Columns acordingly     
       cmbDescription.Splits[0].DisplayColumns["accountName"].Width = w2;

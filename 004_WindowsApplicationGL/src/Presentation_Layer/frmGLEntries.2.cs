@@ -212,7 +212,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                         // The grid row is matched back to the loaded ledgers list by id. Rows with
                         // no match in that list are skipped without any message.
-                        Int64 idLedger = Int64.Parse(grdGLEntries[row1.Index, "idLedger"].ToString());
+                        Int64 idLedger = Int64.Parse(grdGLEntries[row1.Index, "ID"].ToString());
                        
                         Business_Layer.LedgerTable _ledgerTable = null;
                        
@@ -297,7 +297,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                   MessageBox.Show("請先添加GL而不更新條目。", "", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }else
                 {
-                    Int64 idLedger = Int64.Parse(grdGLEntries[rowSelected, "idLedger"].ToString());
+                    Int64 idLedger = Int64.Parse(grdGLEntries[rowSelected, "ID"].ToString());
                      
                     
                     Business_Layer.LedgerTable _ledgerTable = null;
@@ -505,10 +505,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     glPrintEntry = new GLPrintTable();
 
-                    glPrintEntry.entryDate = (DateTime)grdGLEntries.GetData(i, "進入日期");
-                    glPrintEntry.checkNum = grdGLEntries.GetData(i, "支票號").ToString();
-                    glPrintEntry.description = grdGLEntries.GetData(i, "描述").ToString();
-                    glPrintEntry.idLedger = (Int64)grdGLEntries.GetData(i, "idLedger");
+                    glPrintEntry.entryDate = (DateTime)grdGLEntries.GetData(i, "Date");
+                    glPrintEntry.checkNum = grdGLEntries.GetData(i, "Check").ToString();
+                    glPrintEntry.description = grdGLEntries.GetData(i, "Vendor").ToString();
+                    glPrintEntry.idLedger = (Int64)grdGLEntries.GetData(i, "ID");
 
                     glPrintEntries.Add(glPrintEntry);
                 }
@@ -521,10 +521,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     glPrintEntry = new GLPrintTable();
 
-                    glPrintEntry.entryDate = (DateTime)grdGLEntries.GetData(i, "進入日期");
-                    glPrintEntry.checkNum = grdGLEntries.GetData(i, "支票號").ToString();
-                    glPrintEntry.description = grdGLEntries.GetData(i, "描述").ToString();
-                    glPrintEntry.idLedger = (Int64)grdGLEntries.GetData(i, "idLedger");
+                    glPrintEntry.entryDate = (DateTime)grdGLEntries.GetData(i, "Date");
+                    glPrintEntry.checkNum = grdGLEntries.GetData(i, "Check").ToString();
+                    glPrintEntry.description = grdGLEntries.GetData(i, "Vendor").ToString();
+                    glPrintEntry.idLedger = (Int64)grdGLEntries.GetData(i, "ID");
 
                     glPrintEntries.Add(glPrintEntry);
                 }
