@@ -298,7 +298,6 @@ namespace WindowsApplication_AP.Business_Layer
                 var rows = (from d in db.AP_PaymentDetails
                             join a in db.AP_Ledger on d.IdAPLedger equals (long?)a.Id
                             where a.InvoiceDate >= options.startDate && a.InvoiceDate <= options.endDate
-                                  && d.AP_Payments.CheckVoid != true
                             select new { d, a, d.AP_Payments }).ToList();
 
                 list = rows.Select(x => new BalanceRpt
@@ -343,7 +342,7 @@ namespace WindowsApplication_AP.Business_Layer
                         continue;
 
                     var payments = (from d in db.AP_PaymentDetails
-                                    where d.IdAPLedger == a.Id && d.AP_Payments.CheckVoid != true
+                                    where d.IdAPLedger == a.Id
                                     select new { d.AmtPaid, d.AmtDiscount, d.AP_Payments.CheckNumber, d.AP_Payments.CheckDate }).ToList();
                     // An invoice with no payment still gives one row.
                     if (payments.Count == 0)
@@ -390,7 +389,9 @@ namespace WindowsApplication_AP.Business_Layer
                                 && d.AP_Payments.CheckingAccount == options.idMainCheckRegister
                           select new CheckRegisterRpt
                           {
-                              id = d.Id,
+                              // The report makes one block for each id and puts under it the rows
+                              // whose id is the block's idAPPayments: both are the check's id.
+                              id = d.IdAPPayments ?? 0,
                               idAPPayments = d.IdAPPayments ?? 0,
                               checkNumber = d.AP_Payments.CheckNumber,
                               checkDate = d.AP_Payments.CheckDate,
@@ -455,7 +456,6 @@ namespace WindowsApplication_AP.Business_Layer
                 var rows = (from d in db.AP_PaymentDetails
                             join a in db.AP_Ledger on d.IdAPLedger equals (long?)a.Id
                             where a.IdVendor == options.idVendor && a.InvoiceDate >= options.startDate && a.InvoiceDate <= options.endDate
-                                  && d.AP_Payments.CheckVoid != true
                             orderby d.AP_Payments.CheckDate
                             select new { a.Id, d.IdAPPayments, d.AmtPaid, d.AP_Payments }).ToList();
 
