@@ -228,6 +228,7 @@ namespace WindowsApplication_AP
             this.btnCalculator.Name = "btnCalculator";
             this.btnCalculator.SmallImage = ((System.Drawing.Image)(resources.GetObject("btnCalculator.SmallImage")));
             this.btnCalculator.Text = "Calculator";
+            this.btnCalculator.Click += new System.EventHandler(this.btnCalculator_Click);
             // 
             // btnExit
             // 

@@ -226,6 +226,14 @@ namespace WindowsApplication_AP
         }
 
         /// <summary>
+        /// Opens the system calculator.
+        /// </summary>
+        private void btnCalculator_Click(object sender, EventArgs e)
+        {
+            System.Diagnostics.Process.Start("calc.exe");
+        }
+
+        /// <summary>
         /// The style is applied again on load because the parameterless constructor never sets it.
         /// </summary>
         private void frmAPMain_Load(object sender, EventArgs e)
