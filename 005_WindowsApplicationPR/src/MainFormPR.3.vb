@@ -263,6 +263,12 @@ Partial Public NotInheritable Class MainFormPR
     End Sub
 
     Private Sub OpenForm_943_20()
+        Cursor.Current = Cursors.WaitCursor
+        Dim myForm As New PR_943_21
+        g_Year = CInt(RibbonNumericBox5.Text)
+        g_Quarter = CInt(RibbonNumericBox6.Text)
+        If myForm.ShowDialog() = DialogResult.OK Then
+        End If
     End Sub
 
     Private Sub OpenForm_943_21()
@@ -313,6 +319,12 @@ Partial Public NotInheritable Class MainFormPR
     End Sub
 
     Private Sub OpenForm_944_20()
+        Cursor.Current = Cursors.WaitCursor
+        Dim myForm As New PR_944_21
+        g_Year = CInt(RibbonNumericBox5.Text)
+        g_Quarter = CInt(RibbonNumericBox6.Text)
+        If myForm.ShowDialog() = DialogResult.OK Then
+        End If
     End Sub
 
     Private Sub OpenForm_944_21()

@@ -59,19 +59,21 @@ Partial Public NotInheritable Class MainFormPR
         If listStateWithLocalTax.IsStateWithLocalTax(StateComboBox.Text) Then bolNotExternalState = True
         RibbonButton307.Enabled = bolNotExternalState
 
+        ' Each state shows the group of its own returns (the groups are laid out by postal code);
+        ' "Other ..." shows the territories' group (W-2GU, W-3SS).
         Select Case StateComboBox.Text
 
             Case "Alabama"
-                myStateRibbonGroup = RibbonGroup5
-
-            Case "Alaska"
                 myStateRibbonGroup = RibbonGroup7
 
+            Case "Alaska"
+                myStateRibbonGroup = RibbonGroup5
+
             Case "Arizona"
-                myStateRibbonGroup = RibbonGroup8
+                myStateRibbonGroup = RibbonGroup9
 
             Case "Arkansas"
-                myStateRibbonGroup = RibbonGroup9
+                myStateRibbonGroup = RibbonGroup8
 
             Case "California"
                 myStateRibbonGroup = RibbonGroup3
@@ -83,10 +85,10 @@ Partial Public NotInheritable Class MainFormPR
                 myStateRibbonGroup = RibbonGroup11
 
             Case "Delaware"
-                myStateRibbonGroup = RibbonGroup12
+                myStateRibbonGroup = RibbonGroup13
 
             Case "District of Columbia"
-                myStateRibbonGroup = RibbonGroup13
+                myStateRibbonGroup = RibbonGroup12
 
             Case "Florida"
                 myStateRibbonGroup = RibbonGroup14
@@ -95,130 +97,130 @@ Partial Public NotInheritable Class MainFormPR
                 myStateRibbonGroup = RibbonGroup15
 
             Case "Hawaii"
-                myStateRibbonGroup = RibbonGroup16
-
-            Case "Idaho"
                 myStateRibbonGroup = RibbonGroup17
 
-            Case "Illinois"
-                myStateRibbonGroup = RibbonGroup18
-
-            Case "Indiana"
+            Case "Idaho"
                 myStateRibbonGroup = RibbonGroup19
 
-            Case "Iowa"
+            Case "Illinois"
                 myStateRibbonGroup = RibbonGroup20
 
-            Case "Kansas"
+            Case "Indiana"
                 myStateRibbonGroup = RibbonGroup21
 
-            Case "Kentucky"
+            Case "Iowa"
+                myStateRibbonGroup = RibbonGroup18
+
+            Case "Kansas"
                 myStateRibbonGroup = RibbonGroup22
 
-            Case "Louisiana"
+            Case "Kentucky"
                 myStateRibbonGroup = RibbonGroup23
 
-            Case "Maine"
+            Case "Louisiana"
                 myStateRibbonGroup = RibbonGroup24
 
-            Case "Maryland"
-                myStateRibbonGroup = RibbonGroup25
-
-            Case "Massachusetts"
-                myStateRibbonGroup = RibbonGroup26
-
-            Case "Michigan"
+            Case "Maine"
                 myStateRibbonGroup = RibbonGroup27
 
-            Case "Minnesota"
+            Case "Maryland"
+                myStateRibbonGroup = RibbonGroup26
+
+            Case "Massachusetts"
+                myStateRibbonGroup = RibbonGroup25
+
+            Case "Michigan"
                 myStateRibbonGroup = RibbonGroup28
 
-            Case "Mississippi"
+            Case "Minnesota"
                 myStateRibbonGroup = RibbonGroup29
+
+            Case "Mississippi"
+                myStateRibbonGroup = RibbonGroup31
 
             Case "Missouri"
                 myStateRibbonGroup = RibbonGroup30
 
             Case "Montana"
-                myStateRibbonGroup = RibbonGroup31
-
-            Case "Nebraska"
                 myStateRibbonGroup = RibbonGroup32
 
-            Case "Nevada"
-                myStateRibbonGroup = RibbonGroup33
-
-            Case "New Hampshire"
-                myStateRibbonGroup = RibbonGroup34
-
-            Case "New Jersey"
+            Case "Nebraska"
                 myStateRibbonGroup = RibbonGroup35
 
-            Case "New Mexico"
-                myStateRibbonGroup = RibbonGroup36
-
-            Case "New York"
-                myStateRibbonGroup = RibbonGroup37
-
-            Case "North Carolina"
-                myStateRibbonGroup = RibbonGroup38
-
-            Case "North Dakota"
+            Case "Nevada"
                 myStateRibbonGroup = RibbonGroup39
 
-            Case "Oklahoma"
+            Case "New Hampshire"
+                myStateRibbonGroup = RibbonGroup36
+
+            Case "New Jersey"
+                myStateRibbonGroup = RibbonGroup37
+
+            Case "New Mexico"
+                myStateRibbonGroup = RibbonGroup38
+
+            Case "New York"
                 myStateRibbonGroup = RibbonGroup40
+
+            Case "North Carolina"
+                myStateRibbonGroup = RibbonGroup33
+
+            Case "North Dakota"
+                myStateRibbonGroup = RibbonGroup34
+
+            Case "Oklahoma"
+                myStateRibbonGroup = RibbonGroup42
 
             Case "Ohio"
                 myStateRibbonGroup = RibbonGroup41
 
             Case "Oregon"
-                myStateRibbonGroup = RibbonGroup42
-
-            Case "Pennsylvania"
                 myStateRibbonGroup = RibbonGroup43
 
-            Case "Puerto Rico"
+            Case "Pennsylvania"
                 myStateRibbonGroup = RibbonGroup44
 
-            Case "Rhode Island"
+            Case "Puerto Rico"
                 myStateRibbonGroup = RibbonGroup45
 
-            Case "South Carolina"
+            Case "Rhode Island"
                 myStateRibbonGroup = RibbonGroup46
 
-            Case "South Dakota"
+            Case "South Carolina"
                 myStateRibbonGroup = RibbonGroup47
 
-            Case "Tennessee"
+            Case "South Dakota"
                 myStateRibbonGroup = RibbonGroup48
 
-            Case "Texas"
+            Case "Tennessee"
                 myStateRibbonGroup = RibbonGroup49
 
-            Case "Utah"
+            Case "Texas"
                 myStateRibbonGroup = RibbonGroup50
 
-            Case "Vermont"
+            Case "Utah"
                 myStateRibbonGroup = RibbonGroup51
+
+            Case "Vermont"
+                myStateRibbonGroup = RibbonGroup53
 
             Case "Virginia"
                 myStateRibbonGroup = RibbonGroup52
 
             Case "Washington"
-                myStateRibbonGroup = RibbonGroup53
+                myStateRibbonGroup = RibbonGroup54
 
             Case "West Virginia"
-                myStateRibbonGroup = RibbonGroup54
+                myStateRibbonGroup = RibbonGroup56
 
             Case "Wisconsin"
                 myStateRibbonGroup = RibbonGroup55
 
             Case "Wyoming"
-                myStateRibbonGroup = RibbonGroup56
+                myStateRibbonGroup = RibbonGroup57
 
             Case "Other ..."
-                myStateRibbonGroup = RibbonGroup57
+                myStateRibbonGroup = RibbonGroup16
         End Select
 
         ' "Other ..." always enables RibbonButton307 under the label "None", even though the

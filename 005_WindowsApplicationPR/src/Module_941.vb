@@ -60,6 +60,11 @@ Module Module_941
     End Sub
 
     Friend Sub OpenForm_941_20()
+        Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
+        Dim _form As New PR_941_21
+        If _form.ShowDialog = DialogResult.OK Then
+
+        End If
     End Sub
 End Module

@@ -25,7 +25,7 @@ Partial Friend Class PR_944_21
     Friend WithEvents TextBox96 As System.Windows.Forms.TextBox
 
 #Region "Print Test"
-    Dim Months As Collection
+    Dim Months As New Collection
     Private Sub PrintPage_2()
         Dim drawFont As New Font(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(803982), 11)
         Dim drawFont1 As New Font(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(804008), 8)

@@ -9,6 +9,33 @@ Imports Microsoft.Win32
 Partial Class PR_944_21
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
+    Private Sub PR_944_21_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.VisualStyle = CType(g_ProgramVisualStyle, C1.Win.C1Ribbon.VisualStyle)
+
+        Select Case CInt(g_Year)
+            Case 2023
+                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_1.GetHbitmap)
+                Me.C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_2.GetHbitmap)
+                Me.C1PictureBox3.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_3.GetHbitmap)
+                Me.C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_v.GetHbitmap)
+        End Select
+
+        Call GetMounthCollections()
+
+        myTextBoxArray1 = New TextBox() {TextBox1, TextBox8, TextBox20, TextBox23, TextBox24, TextBox53, TextBox54, TextBox55, TextBox56}
+
+        myTextBoxArray4 = New TextBox() {TextBox38, TextBox31, TextBox32, TextBox33, TextBox34}
+
+        'Retrieve Information of Company and Preparer
+        Call RetrieveGeneralInfomation()
+        Call Calculate944()
+
+    End Sub
+
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
+        Me.Close()
+    End Sub
+
     Private Sub RetrieveGeneralInfomation()
         Dim strTemp As String = String.Empty
         Dim hashGeneralInfo As Hashtable

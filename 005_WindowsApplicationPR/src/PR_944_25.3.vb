@@ -2,7 +2,7 @@ Partial Class PR_944_25
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     Private myTextBoxArray4() As TextBox
-    Private Months As Collection
+    Private Months As New Collection
 
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents TextBox69 As System.Windows.Forms.TextBox

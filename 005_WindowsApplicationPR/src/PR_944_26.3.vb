@@ -11,7 +11,7 @@ Partial Friend Class PR_944_26
 
     Dim myTextBoxArray4() As TextBox
 
-    Dim Months As Collection
+    Dim Months As New Collection
 
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents TextBox69 As System.Windows.Forms.TextBox
