@@ -274,4 +274,51 @@ Public Class JobTests
         Assert.Equal({type1099}, co.Returns.Select(Function(r) r.Type1099).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub Print1096_SumsTheYearsReturnsOfTheChosenTypeOntoTheForm()
+        Dim vendor = co.AddVendor("V100", "Acme Consulting LLC", "1099-NEC", "1")
+        Module_1099.AddQuickEntry1099(vendor, "1099-NEC", "1", 12500.5D)
+        Module_1099.AddQuickEntry1099(co.AddVendor("V200", "Birch Design LLC", "1099-NEC", "1"), "1099-NEC", "1", 700D)
+        Module_1099.AddQuickEntry1099(vendor, "1099-MISC", "1", 55D)
+        Dim text = Company.PrintedText(Sub()
+                                           Company.Answering(Sub(f)
+                                                                 Dim frm = TryCast(f, Form_1096_26)
+                                                                 If frm Is Nothing OrElse frm.RadioButton17.Checked Then Return
+                                                                 frm.RadioButton17.Checked = True
+                                                                 Later(f, Sub()
+                                                                              frm.ActPrint.PerformClick()
+                                                                              frm.Close()
+                                                                          End Sub)
+                                                             End Sub, Sub() Press("1096"))
+                                       End Sub)
+        Assert.Contains("Test Company", text)
+        Assert.Contains("12-3456789", text)
+        Assert.Matches("\b2\b\s+0\.00", text)
+        Assert.Contains("13,200.50", text)
+    End Sub
+
+    <Fact>
+    Public Sub Adjustment_KeepsTheOffsetsUnderTheNameThePrintCodeReads()
+        Dim work = Path.Combine(co.Folder, "work")
+        Directory.CreateDirectory(work)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CreditsUpdate.xml"), Path.Combine(work, "CreditsUpdate.xml"))
+        Dim before = Environment.CurrentDirectory
+        Environment.CurrentDirectory = work
+        Try
+            Company.Answering(Sub(f)
+                                  Dim frm = TryCast(f, Form_Adjust)
+                                  If frm Is Nothing OrElse frm.NumericUpDown1.Value = 7 Then Return
+                                  frm.cmb1099Form.SelectedItem = "1099-NEC"
+                                  frm.NumericUpDown1.Value = 7
+                                  frm.NumericUpDown2.Value = 3
+                                  Later(f, Sub() frm.ActOk.PerformClick())
+                              End Sub, Sub() Press("Adjustment"))
+            Dim x, y As Integer
+            Module_XML.GetAdjustFormInformation("1099-NEC", x, y)
+            Assert.Equal((7, 3), (x, y))
+        Finally
+            Environment.CurrentDirectory = before
+        End Try
+    End Sub
+
 End Class
