@@ -158,9 +158,12 @@ namespace C1.Win.C1Ribbon
 
         internal IEnumerable<object> Views => views;
 
+        /// <summary>Shows the item's settings on its views; the views of a disposed form are passed over
+        /// (the item keeps the settings).</summary>
         internal void UpdateViews()
         {
-            foreach (var v in views) Apply(v);
+            foreach (var v in views)
+                if (!(v is Control c && c.IsDisposed) && !(v is ToolStripItem t && t.IsDisposed)) Apply(v);
         }
 
         internal virtual void Apply(object view)
