@@ -18,7 +18,7 @@ namespace System.Data.SqlServerCe
                 if (registered) return;
                 foreach (var type in new[] { typeof(DatePart), typeof(DateAdd), typeof(DateDiff), typeof(DateName), typeof(Year), typeof(Month),
                     typeof(Day), typeof(GetDate), typeof(Len), typeof(DataLength), typeof(CharIndex), typeof(Left), typeof(Right),
-                    typeof(Add), typeof(ToDateTime), typeof(NewId) })
+                    typeof(Add), typeof(ToDateTime), typeof(NewId), typeof(ToBit) })
                     SqliteFunction.RegisterFunction(type);
                 registered = true;
             }
@@ -250,6 +250,24 @@ namespace System.Data.SqlServerCe
                 if (y is string) y = double.Parse((string)y, CultureInfo.InvariantCulture);
                 if (x is long lx && y is long ly) return lx + ly;
                 return Convert.ToDouble(x, CultureInfo.InvariantCulture) + Convert.ToDouble(y, CultureInfo.InvariantCulture);
+            }
+        }
+
+        // CONVERT(bit, x): the texts 'True' and 'False' (any case) give 1 and 0, other values 1 when not zero.
+        [SqliteFunction(Name = "TSQL_BIT", Arguments = 1, FuncType = FunctionType.Scalar)]
+        sealed class ToBit : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                if (IsNull(a[0])) return DBNull.Value;
+                if (a[0] is string s)
+                {
+                    s = s.Trim();
+                    if (s.Equals("True", StringComparison.OrdinalIgnoreCase)) return 1L;
+                    if (s.Equals("False", StringComparison.OrdinalIgnoreCase)) return 0L;
+                    return double.TryParse(s, NumberStyles.Float, CultureInfo.InvariantCulture, out double d) && d != 0 ? 1L : 0L;
+                }
+                return Convert.ToDouble(a[0], CultureInfo.InvariantCulture) != 0 ? 1L : 0L;
             }
         }
 

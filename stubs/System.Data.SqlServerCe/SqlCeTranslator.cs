@@ -5,7 +5,8 @@
 //   CROSS APPLY (q) AS [t]                   CROSS APPLY also keeps only rows where EXISTS (q)
 //   @@IDENTITY                            -> last_insert_rowid()
 //   IDENT_CURRENT('t')                    -> the table's last identity (sqlite_sequence)
-//   CONVERT(type, x[, style]), CAST(x AS type) -> CAST to the SQLite storage of type (dates: TSQL_DATETIME)
+//   CONVERT(type, x[, style]), CAST(x AS type) -> CAST to the SQLite storage of type (dates: TSQL_DATETIME,
+//                                            bit: TSQL_BIT, which reads 'True'/'False')
 //   ISNULL -> IFNULL, COUNT_BIG -> COUNT, SUBSTRING -> substr, LEFT/RIGHT -> TSQL_LEFT/TSQL_RIGHT;
 //   DATEPART, DATEADD, DATEDIFF, DATENAME, YEAR, MONTH, DAY, GETDATE, LEN, DATALENGTH, CHARINDEX, NEWID
 //                                         -> functions registered in SqlCeFunctions
@@ -654,7 +655,7 @@ namespace System.Data.SqlServerCe
                 case "DATETIME": case "DATE": case "SMALLDATETIME": case "DATETIME2":
                     return new List<Tok> { Word("TSQL_DATETIME"), Group(expr) };
                 case "BIT":
-                    return new List<Tok> { Group(Word("CAST"), Group(expr.Concat(new[] { Word("AS"), Word("INTEGER") }).ToList()), Op("<>"), new Tok(K.Num, "0")) };
+                    return new List<Tok> { Word("TSQL_BIT"), Group(expr) };
                 case "INT": case "INTEGER": case "BIGINT": case "SMALLINT": case "TINYINT":
                     storage = "INTEGER"; break;
                 case "FLOAT": case "REAL": case "DECIMAL": case "NUMERIC": case "DEC": case "MONEY": case "SMALLMONEY":
@@ -855,7 +856,7 @@ namespace System.Data.SqlServerCe
 
         static readonly HashSet<string> numberFunctions = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
             { "COUNT", "SUM", "AVG", "LEN", "DATALENGTH", "CHARINDEX", "DATEPART", "DATEDIFF", "YEAR", "MONTH", "DAY", "ABS",
-              "ROUND", "FLOOR", "CEILING", "POWER", "SQRT", "last_insert_rowid", "length" };
+              "ROUND", "FLOOR", "CEILING", "POWER", "SQRT", "last_insert_rowid", "length", "TSQL_BIT" };
 
         /// <summary>'s' text, 'n' number, 'd' date, 'u' unknown.</summary>
         static char TermKind(List<Tok> term, Dictionary<string, char> kinds)
