@@ -105,10 +105,9 @@ Partial Module Module_W2
 
         Try
 
-            ' Year is compared as a string, so strYear must match the stored text exactly. A year
-            ' with no rows queues nothing, and the submit then changes nothing.
+            ' A year with no rows queues nothing, and the submit then changes nothing.
             For Each linej2 In (From line2 In dtx.PR_W2Information
-                                 Where line2.Year.Equals(strYear)
+                                 Where line2.Year = CInt(Val(strYear))
                                  Select line2)
                 dtx.PR_W2Information.DeleteOnSubmit(linej2)
             Next
@@ -116,7 +115,7 @@ Partial Module Module_W2
             ' State and local rows for the year are queued on the same context, so they are
             ' submitted together with the W-2 rows above.
             For Each linej2_a In (From line2 In dtx.PR_W2LocalAndStateAdditionalInfo
-                                  Where line2.Year.Equals(strYear)
+                                  Where line2.Year = CInt(Val(strYear))
                                   Select line2)
                 dtx.PR_W2LocalAndStateAdditionalInfo.DeleteOnSubmit(linej2_a)
             Next

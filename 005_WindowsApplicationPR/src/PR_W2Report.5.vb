@@ -140,7 +140,7 @@ Partial Class PR_W2Report
                     ' whole run with a message, and the remaining selected rows are not printed.
                     Dim W2Obj As Object = db9.PR_W2Information.Where(Function(p) p.Id.Equals(w2_id)).First
                     If Not W2Obj Is Nothing Then
-                        Dim emp_id As String = W2Obj.Id.ToString
+                        Dim emp_id As String = W2Obj.EmpID.ToString
                         Dim EMPObj = db9.PR_EmployeeInfo.Where(Function(p) p.Id.Equals(emp_id)).First
                         If Not EMPObj Is Nothing Then
                             ' A page is added only when a third statement is about to be drawn, so
@@ -170,7 +170,7 @@ Partial Class PR_W2Report
                             rectF1.Y = y + 35 + (page_Height * idx_printR)
                             rectF1.X = x + 50
                             rectF1.X = x + 132
-                            att = IIf(W2Obj.Final_W2, "X", "")
+                            att = IIf(W2Obj.FieldVoid, "X", "")
 
                             If bBlankDocument Then
                                 C1PdfDocument1.DrawString(att, fontT, Brushes.Black, rectF1, StringFormat1)
@@ -191,18 +191,18 @@ Partial Class PR_W2Report
                             ' at the first character it cannot read, so stored amounts must not
                             ' carry thousands separators: "1,234.00" reads as 1. The "$###,###.00"
                             ' format shows 1234.5 as "$1,234.50" and 0.5 as "$.50".
-                            If (Not IsNothing(W2Obj.box1) AndAlso Val(W2Obj.box1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field1) AndAlso Val(W2Obj.Field1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 465
-                            If (Not IsNothing(W2Obj.box2) AndAlso Val(W2Obj.box2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field2) AndAlso Val(W2Obj.Field2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
 
                             rectF1.Y = y + 85 + (page_Height * idx_printR)
                             rectF1.X = x + 45
                             C1PdfDocument1.DrawString(ht_company(1), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.Y = y + 88 + (page_Height * idx_printR)
                             rectF1.X = x + 345
-                            If (Not IsNothing(W2Obj.box3) AndAlso Val(W2Obj.box3) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box3), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field3) AndAlso Val(W2Obj.Field3) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field3), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 465
-                            If (Not IsNothing(W2Obj.box4) AndAlso Val(W2Obj.box4) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box4), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field4) AndAlso Val(W2Obj.Field4) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field4), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
 
                             rectF1.Y = y + 95 + (page_Height * idx_printR)
                             rectF1.X = x + 45
@@ -211,9 +211,9 @@ Partial Class PR_W2Report
                             C1PdfDocument1.DrawString(ht_company(3), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.Y = y + 112 + (page_Height * idx_printR)
                             rectF1.X = x + 345
-                            If (Not IsNothing(W2Obj.box5) AndAlso Val(W2Obj.box5) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box5), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field5) AndAlso Val(W2Obj.Field5) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field5), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 465
-                            If (Not IsNothing(W2Obj.box6) AndAlso Val(W2Obj.box6) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box6), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field6) AndAlso Val(W2Obj.Field6) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field6), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
 
                             rectF1.Y = y + 115 + (page_Height * idx_printR)
                             rectF1.X = x + 45
@@ -224,15 +224,15 @@ Partial Class PR_W2Report
                             C1PdfDocument1.DrawString(ht_company(5) + " " + ht_company(6) + " " + ht_company(7), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.Y = y + 135 + (page_Height * idx_printR)
                             rectF1.X = x + 345
-                            If (Not IsNothing(W2Obj.box7) AndAlso Val(W2Obj.box7) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box7), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field7) AndAlso Val(W2Obj.Field7) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field7), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 465
-                            If (Not IsNothing(W2Obj.box8) AndAlso Val(W2Obj.box8) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box8), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field8) AndAlso Val(W2Obj.Field8) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field8), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
 
                             rectF1.Y = y + 160 + (page_Height * idx_printR)
                             rectF1.X = x + 45
                             C1PdfDocument1.DrawString(EMPObj.EmpID, fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 465
-                            If (Not IsNothing(W2Obj.box25) AndAlso Val(W2Obj.box25) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box25), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field10) AndAlso Val(W2Obj.Field10) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field10), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
 
                             rectF1.Y = y + 183 + (page_Height * idx_printR)
                             rectF1.X = x + 45
@@ -244,10 +244,10 @@ Partial Class PR_W2Report
                             If g_Year > 2025 Then
                                 rectF1.Y = y + 173 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                If (Not IsNothing(W2Obj.box29) AndAlso Val(W2Obj.box29) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box29), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field11) AndAlso Val(W2Obj.Field11) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field11), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             Else
                                 rectF1.X = x + 345
-                                If (Not IsNothing(W2Obj.box29) AndAlso Val(W2Obj.box29) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box29), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field11) AndAlso Val(W2Obj.Field11) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field11), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             End If
 
                             rectF1.Y = y + 203 + (page_Height * idx_printR)
@@ -258,24 +258,24 @@ Partial Class PR_W2Report
                             If g_Year > 2025 Then
                                 rectF1.Y = y + 197 + (page_Height * idx_printR)
                                 rectF1.X = x + 346
-                                att = IIf(W2Obj.box11, "X", "")
+                                att = IIf(W2Obj.Field13_1, "X", "")
                                 C1PdfDocument1.DrawString(att, fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 382
-                                att = IIf(W2Obj.box12, "X", "")
+                                att = IIf(W2Obj.Field13_2, "X", "")
                                 C1PdfDocument1.DrawString(att, fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 418
-                                att = IIf(W2Obj.box13, "X", "")
+                                att = IIf(W2Obj.Field13_3, "X", "")
                                 C1PdfDocument1.DrawString(att, fontT, Brushes.Black, rectF1, StringFormat1)
                             Else
                                 rectF1.Y = y + 209 + (page_Height * idx_printR)
                                 rectF1.X = x + 348
-                                att = IIf(W2Obj.box11, "X", "")
+                                att = IIf(W2Obj.Field13_1, "X", "")
                                 C1PdfDocument1.DrawString(att, fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 384
-                                att = IIf(W2Obj.box12, "X", "")
+                                att = IIf(W2Obj.Field13_2, "X", "")
                                 C1PdfDocument1.DrawString(att, fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 420
-                                att = IIf(W2Obj.box13, "X", "")
+                                att = IIf(W2Obj.Field13_3, "X", "")
                                 C1PdfDocument1.DrawString(att, fontT, Brushes.Black, rectF1, StringFormat1)
                             End If
 
@@ -292,119 +292,119 @@ Partial Class PR_W2Report
                             If g_Year > 2025 Then
                                 rectF1.Y = y + 222 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                C1PdfDocument1.DrawString(W2Obj.box14, fontB, Brushes.Black, rectF1, StringFormat1)
+                                C1PdfDocument1.DrawString(W2Obj.Field14_1Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box14_A) AndAlso Val(W2Obj.box14_A) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box14_A), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_1) AndAlso Val(W2Obj.Field14_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field14_1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.Y = y + 232 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                C1PdfDocument1.DrawString(W2Obj.box14_2, fontB, Brushes.Black, rectF1, StringFormat1)
+                                C1PdfDocument1.DrawString(W2Obj.Field14_2Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box14_2_A) AndAlso Val(W2Obj.box14_2_A) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box14_2_A), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_2) AndAlso Val(W2Obj.Field14_2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field14_2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.Y = y + 242 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                C1PdfDocument1.DrawString(W2Obj.box14_3, fontB, Brushes.Black, rectF1, StringFormat1)
+                                C1PdfDocument1.DrawString(W2Obj.Field14_3Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box14_3_A) AndAlso Val(W2Obj.box14_3_A) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box14_3_A), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_3) AndAlso Val(W2Obj.Field14_3) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field14_3), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.Y = y + 268 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                If (Not IsNothing(W2Obj.box15_4)) Then C1PdfDocument1.DrawString(W2Obj.box15_4, fontB, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_4Code)) Then C1PdfDocument1.DrawString(W2Obj.Field14_4Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box15_A)) Then C1PdfDocument1.DrawString(W2Obj.box15_A, fontB, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_4)) Then C1PdfDocument1.DrawString(W2Obj.Field14_4, fontB, Brushes.Black, rectF1, StringFormat1)
                             Else
                                 rectF1.Y = y + 235 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                C1PdfDocument1.DrawString(W2Obj.box14, fontB, Brushes.Black, rectF1, StringFormat1)
+                                C1PdfDocument1.DrawString(W2Obj.Field14_1Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box14_A) AndAlso Val(W2Obj.box14_A) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box14_A), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_1) AndAlso Val(W2Obj.Field14_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field14_1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.Y = y + 245 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                C1PdfDocument1.DrawString(W2Obj.box14_2, fontB, Brushes.Black, rectF1, StringFormat1)
+                                C1PdfDocument1.DrawString(W2Obj.Field14_2Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box14_2_A) AndAlso Val(W2Obj.box14_2_A) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box14_2_A), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_2) AndAlso Val(W2Obj.Field14_2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field14_2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.Y = y + 255 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                C1PdfDocument1.DrawString(W2Obj.box14_3, fontB, Brushes.Black, rectF1, StringFormat1)
+                                C1PdfDocument1.DrawString(W2Obj.Field14_3Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box14_3_A) AndAlso Val(W2Obj.box14_3_A) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box14_3_A), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_3) AndAlso Val(W2Obj.Field14_3) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field14_3), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.Y = y + 265 + (page_Height * idx_printR)
                                 rectF1.X = x + 345
-                                C1PdfDocument1.DrawString(W2Obj.box15_4, fontB, Brushes.Black, rectF1, StringFormat1)
+                                C1PdfDocument1.DrawString(W2Obj.Field14_4Code, fontB, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 400
-                                If (Not IsNothing(W2Obj.box15_A) AndAlso Val(W2Obj.box15_A) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box15_A), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field14_4) AndAlso Val(W2Obj.Field14_4) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field14_4), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             End If
 
                             ' Codes sit at x + 470 and amounts at x + 500, in four rows about 25
                             ' units apart. These positions are the same for every year.
                             rectF1.Y = y + 184 + (page_Height * idx_printR)
                             rectF1.X = x + 470
-                            C1PdfDocument1.DrawString(W2Obj.box16_a, fontT, Brushes.Black, rectF1, StringFormat1)
+                            C1PdfDocument1.DrawString(W2Obj.Field12_1Code, fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 500
-                            If (Not IsNothing(W2Obj.box16_b) AndAlso Val(W2Obj.box16_b) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box16_b), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field12_1) AndAlso Val(W2Obj.Field12_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field12_1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.Y = y + 209 + (page_Height * idx_printR)
                             rectF1.X = x + 470
-                            C1PdfDocument1.DrawString(W2Obj.box17_c, fontT, Brushes.Black, rectF1, StringFormat1)
+                            C1PdfDocument1.DrawString(W2Obj.Field12_2Code, fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 500
-                            If (Not IsNothing(W2Obj.box17_d) AndAlso Val(W2Obj.box17_d) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box17_d), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field12_2) AndAlso Val(W2Obj.Field12_2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field12_2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.Y = y + 233 + (page_Height * idx_printR)
                             rectF1.X = x + 470
-                            C1PdfDocument1.DrawString(W2Obj.box18_e, fontT, Brushes.Black, rectF1, StringFormat1)
+                            C1PdfDocument1.DrawString(W2Obj.Field12_3Code, fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 500
-                            If (Not IsNothing(W2Obj.box18_f) AndAlso Val(W2Obj.box18_f) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box18_f), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field12_3) AndAlso Val(W2Obj.Field12_3) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field12_3), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.Y = y + 258 + (page_Height * idx_printR)
                             rectF1.X = x + 470
-                            C1PdfDocument1.DrawString(W2Obj.box18_g, fontT, Brushes.Black, rectF1, StringFormat1)
+                            C1PdfDocument1.DrawString(W2Obj.Field12_4Code, fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 500
-                            If (Not IsNothing(W2Obj.box18_h) AndAlso Val(W2Obj.box18_h) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box18_h), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field12_4) AndAlso Val(W2Obj.Field12_4) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field12_4), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
 
                             rectF1.Y = y + 293 + (page_Height * idx_printR)
                             rectF1.X = x + 40
                             ' Len returns 0 for Nothing as well as for an empty string, so a
                             ' missing code skips this whole block, including the lookup.
-                            If Len(W2Obj.Supp_Txt) > 0 Then
-                                C1PdfDocument1.DrawString(W2Obj.Supp_Txt, fontT, Brushes.Black, rectF1, StringFormat1)
+                            If Len(W2Obj.Field15_1) > 0 Then
+                                C1PdfDocument1.DrawString(W2Obj.Field15_1, fontT, Brushes.Black, rectF1, StringFormat1)
                                 ' Appending "" turns a Nothing code into an empty string before it
                                 ' is used in the query.
-                                att = W2Obj.Supp_Txt & ""
+                                att = W2Obj.Field15_1 & ""
                                 ' FirstOrDefault returns Nothing when the code has no PR_StateID
                                 ' row. The + "" below makes that draw as an empty string.
                                 att = db9.PR_StateID.Where(Function(p) p.StateCode = att).Select(Function(p) p.SWTID).FirstOrDefault
                                 rectF1.X = x + 70
                                 C1PdfDocument1.DrawString(att + "", fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 200
-                                If (Not IsNothing(W2Obj.Supp_Txt1) AndAlso Val(W2Obj.Supp_Txt1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Supp_Txt1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field16_1) AndAlso Val(W2Obj.Field16_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field16_1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 285
-                                If (Not IsNothing(W2Obj.box_supp2) AndAlso Val(W2Obj.box_supp2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box_supp2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field17_1) AndAlso Val(W2Obj.Field17_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field17_1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             End If
                             ' These three columns print whether or not a code is set on the line
                             ' above.
                             rectF1.X = x + 365
-                            If (Not IsNothing(W2Obj.box_supp3) AndAlso Val(W2Obj.box_supp3) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box_supp3), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field18_1) AndAlso Val(W2Obj.Field18_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field18_1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 455
-                            If (Not IsNothing(W2Obj.box_supp4) AndAlso Val(W2Obj.box_supp4) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box_supp4), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field19_1) AndAlso Val(W2Obj.Field19_1) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field19_1), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 530
-                            C1PdfDocument1.DrawString(W2Obj.box_supp4_1, fontT, Brushes.Black, rectF1, StringFormat1)
+                            C1PdfDocument1.DrawString(W2Obj.Field20_1, fontT, Brushes.Black, rectF1, StringFormat1)
 
                             rectF1.Y = y + 313 + (page_Height * idx_printR)
                             rectF1.X = x + 40
                             ' The same rules as the first supplementary line apply here, 20 units
                             ' lower.
-                            If Len(W2Obj.Supp_Txt22) > 0 Then
-                                C1PdfDocument1.DrawString(W2Obj.Supp_Txt22, fontT, Brushes.Black, rectF1, StringFormat1)
-                                att = W2Obj.Supp_Txt22 & ""
+                            If Len(W2Obj.Field15_2) > 0 Then
+                                C1PdfDocument1.DrawString(W2Obj.Field15_2, fontT, Brushes.Black, rectF1, StringFormat1)
+                                att = W2Obj.Field15_2 & ""
                                 att = db9.PR_StateID.Where(Function(p) p.StateCode = att).Select(Function(p) p.SWTID).FirstOrDefault
                                 rectF1.X = x + 70
                                 C1PdfDocument1.DrawString(att + "", fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 200
-                                If (Not IsNothing(W2Obj.Supp_Txt2) AndAlso Val(W2Obj.Supp_Txt2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Supp_Txt2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field16_2) AndAlso Val(W2Obj.Field16_2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field16_2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                                 rectF1.X = x + 285
-                                If (Not IsNothing(W2Obj.box_supp22) AndAlso Val(W2Obj.box_supp22) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box_supp22), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                                If (Not IsNothing(W2Obj.Field17_2) AndAlso Val(W2Obj.Field17_2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field17_2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             End If
                             rectF1.X = x + 365
-                            If (Not IsNothing(W2Obj.box_supp32) AndAlso Val(W2Obj.box_supp32) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box_supp32), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field18_2) AndAlso Val(W2Obj.Field18_2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field18_2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 455
-                            If (Not IsNothing(W2Obj.box_supp42) AndAlso Val(W2Obj.box_supp42) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.box_supp42), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
+                            If (Not IsNothing(W2Obj.Field19_2) AndAlso Val(W2Obj.Field19_2) > 0) Then C1PdfDocument1.DrawString(Format(Val(W2Obj.Field19_2), "$###,###.00"), fontT, Brushes.Black, rectF1, StringFormat1)
                             rectF1.X = x + 530
-                            C1PdfDocument1.DrawString(W2Obj.box_supp4_12, fontT, Brushes.Black, rectF1, StringFormat1)
+                            C1PdfDocument1.DrawString(W2Obj.Field20_2, fontT, Brushes.Black, rectF1, StringFormat1)
                             ' The W-2 footer depends on the year. After 2024 only "Form W-2 RPT"
                             ' is drawn. 2024 draws "Form W-2 STMT" plus a caption. Earlier years
                             ' also draw the full year in bold 20 pt. The second slot uses slightly
