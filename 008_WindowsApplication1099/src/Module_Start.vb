@@ -23,7 +23,12 @@ Module Module_Start
         CreateCompanyDatabase(frmMain.m_strConnectionString)
         ' The company folder's temp folder, where the 1096 of 2026 is written before it is shown.
         If Not String.IsNullOrEmpty(frmMain.m_strDatabasePath) Then IO.Directory.CreateDirectory(frmMain.m_strDatabasePath & frmMain.m_strMyCompanyID & "\temp")
-        Application.Run(frmMain)
+        Try
+            Application.Run(frmMain)
+        Catch ex As ObjectDisposedException When frmMain.IsDisposed
+            ' A check of the main window ended the program while the window loaded (Application.Exit
+            ' in its Load); Mono then still tries to show the disposed window.
+        End Try
     End Sub
 
     ''' <summary>The main window with its public fields filled from the arguments that are given.</summary>

@@ -128,4 +128,19 @@ Public Class RuleTests
         form1096.CheckBox1.Checked = False
         Assert.Equal(("1", "700.00"), (form1096.TextBox5.Text, form1096.TextBox7.Text))
     End Sub
+
+    <Fact>
+    Public Sub TheEntriesListLeavesOutPayrollReturns()
+        Dim vendor = co.AddVendor("V100", "Acme", "1099-NEC", "1")
+        Module_1099.AddQuickEntry1099(vendor, "1099-NEC", "1", 10D)
+        Module_1099.AddQuickEntry1099(vendor, "1099-MISC", "1", 20D)
+        Using db = co.Context()
+            db.Main_1099.Single(Function(r) r.Type1099 = "1099-MISC").Payroll = True
+            db.SubmitChanges()
+        End Using
+        Dim entries As New ActivitiesForm With {.m_MyForm = AME_Form._Entries}
+        Company.Opened(entries)
+        Dim grid = entries.C1FlexGrid
+        Assert.Equal({"1099-NEC"}, Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) CStr(grid(r, 5))).ToArray)
+    End Sub
 End Class
