@@ -76,8 +76,8 @@ Module Module_W3
                 ' Counts every statement that matches, even one with all amounts empty.
                 strEmployeeCount = listofW2Info.Count.ToString
 
-                ' Box 5 is not summed. Boxes 1 to 4 go to indexes 0 to 3, and boxes 6 to 10 go to
-                ' indexes 4 to 8.
+                ' Boxes 1 to 8 go to indexes 0 to 7, box 10 to index 8, box 12 to index 10, and the
+                ' state and local boxes 16 to 19 to indexes 15 to 18.
                 For index As Object = 0 To listofW2Info.Count - 1
 
                     If Not IsNothing(listofW2Info(index).Field1) Then
@@ -98,20 +98,20 @@ Module Module_W3
                         myTextBoxArray(3).Text = Math.Round(CDec(Val(myTextBoxArray(3).Text) + listofW2Info(index).Field4), 2).ToString("F2")
                     End If
 
+                    If Not IsNothing(listofW2Info(index).Field5) Then
+                        myTextBoxArray(4).Text = Math.Round(CDec(Val(myTextBoxArray(4).Text) + listofW2Info(index).Field5), 2).ToString("F2")
+                    End If
+
                     If Not IsNothing(listofW2Info(index).Field6) Then
-                        myTextBoxArray(4).Text = Math.Round(CDec(Val(myTextBoxArray(4).Text) + listofW2Info(index).Field6), 2).ToString("F2")
+                        myTextBoxArray(5).Text = Math.Round(CDec(Val(myTextBoxArray(5).Text) + listofW2Info(index).Field6), 2).ToString("F2")
                     End If
 
                     If Not IsNothing(listofW2Info(index).Field7) Then
-                        myTextBoxArray(5).Text = Math.Round(CDec(Val(myTextBoxArray(5).Text) + listofW2Info(index).Field7), 2).ToString("F2")
+                        myTextBoxArray(6).Text = Math.Round(CDec(Val(myTextBoxArray(6).Text) + listofW2Info(index).Field7), 2).ToString("F2")
                     End If
 
                     If Not IsNothing(listofW2Info(index).Field8) Then
-                        myTextBoxArray(6).Text = Math.Round(CDec(Val(myTextBoxArray(6).Text) + listofW2Info(index).Field8), 2).ToString("F2")
-                    End If
-
-                    If Not IsNothing(listofW2Info(index).Field9) Then
-                        myTextBoxArray(7).Text = Math.Round(CDec(Val(myTextBoxArray(7).Text) + listofW2Info(index).Field9), 2).ToString("F2")
+                        myTextBoxArray(7).Text = Math.Round(CDec(Val(myTextBoxArray(7).Text) + listofW2Info(index).Field8), 2).ToString("F2")
                     End If
 
                     If Not IsNothing(listofW2Info(index).Field10) Then
@@ -148,31 +148,31 @@ Module Module_W3
                         End If
                     End If
 
-                    If Not IsNothing(listofW2Info(index).Field13) Then
-                        myTextBoxArray(15).Text = Math.Round(CDec(Val(myTextBoxArray(15).Text) + listofW2Info(index).Field13), 2).ToString("F2")
-                    End If
-                    If Not IsNothing(listofW2Info(index).Field13) Then
-                        myTextBoxArray(15).Text = Math.Round(CDec(Val(myTextBoxArray(15).Text) + listofW2Info(index).Field13), 2).ToString("F2")
-                    End If
                     'Box 14 is not applicable to us
                     If Not IsNothing(listofW2Info(index).Field16_1) Then
-                        ' Both state lines of boxes 16, 17 and 18 add into the same summary box.
-                        myTextBoxArray(16).Text = Math.Round(CDec(Val(myTextBoxArray(16).Text) + listofW2Info(index).Field16_1), 2).ToString("F2")
+                        ' Both state lines of boxes 16 to 19 add into the same summary box.
+                        myTextBoxArray(15).Text = Math.Round(CDec(Val(myTextBoxArray(15).Text) + listofW2Info(index).Field16_1), 2).ToString("F2")
                     End If
                     If Not IsNothing(listofW2Info(index).Field16_2) Then
-                        myTextBoxArray(16).Text = Math.Round(CDec(Val(myTextBoxArray(16).Text) + listofW2Info(index).Field16_2), 2).ToString("F2")
+                        myTextBoxArray(15).Text = Math.Round(CDec(Val(myTextBoxArray(15).Text) + listofW2Info(index).Field16_2), 2).ToString("F2")
                     End If
                     If Not IsNothing(listofW2Info(index).Field17_1) Then
-                        myTextBoxArray(17).Text = Math.Round(CDec(Val(myTextBoxArray(17).Text) + listofW2Info(index).Field17_1), 2).ToString("F2")
+                        myTextBoxArray(16).Text = Math.Round(CDec(Val(myTextBoxArray(16).Text) + listofW2Info(index).Field17_1), 2).ToString("F2")
                     End If
                     If Not IsNothing(listofW2Info(index).Field17_2) Then
-                        myTextBoxArray(17).Text = Math.Round(CDec(Val(myTextBoxArray(17).Text) + listofW2Info(index).Field17_2), 2).ToString("F2")
+                        myTextBoxArray(16).Text = Math.Round(CDec(Val(myTextBoxArray(16).Text) + listofW2Info(index).Field17_2), 2).ToString("F2")
                     End If
                     If Not IsNothing(listofW2Info(index).Field18_1) Then
-                        myTextBoxArray(18).Text = Math.Round(CDec(Val(myTextBoxArray(18).Text) + listofW2Info(index).Field18_1), 2).ToString("F2")
+                        myTextBoxArray(17).Text = Math.Round(CDec(Val(myTextBoxArray(17).Text) + listofW2Info(index).Field18_1), 2).ToString("F2")
                     End If
                     If Not IsNothing(listofW2Info(index).Field18_2) Then
-                        myTextBoxArray(18).Text = Math.Round(CDec(Val(myTextBoxArray(18).Text) + listofW2Info(index).Field18_2), 2).ToString("F2")
+                        myTextBoxArray(17).Text = Math.Round(CDec(Val(myTextBoxArray(17).Text) + listofW2Info(index).Field18_2), 2).ToString("F2")
+                    End If
+                    If Not IsNothing(listofW2Info(index).Field19_1) Then
+                        myTextBoxArray(18).Text = Math.Round(CDec(Val(myTextBoxArray(18).Text) + listofW2Info(index).Field19_1), 2).ToString("F2")
+                    End If
+                    If Not IsNothing(listofW2Info(index).Field19_2) Then
+                        myTextBoxArray(18).Text = Math.Round(CDec(Val(myTextBoxArray(18).Text) + listofW2Info(index).Field19_2), 2).ToString("F2")
                     End If
 
                 Next index
