@@ -418,6 +418,7 @@ Partial Public NotInheritable Class MainFormPR
             If Val(RibbonNumericBox5.Text) > 2026 Then
                 PrintPdfFileFromPayroll("Forms.W2c")
             ElseIf Val(RibbonNumericBox5.Text) > 2025 Then
+                OpenForm_PR_W2c_26()
             ElseIf Val(RibbonNumericBox5.Text) > 2022 Then
                 ' Years 2023 to 2025 open the _23 correction form.
                 OpenForm_PR_W2c_23()
