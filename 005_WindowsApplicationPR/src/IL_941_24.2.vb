@@ -80,7 +80,7 @@ Partial Class IL_941_24
             ' Nothing.
             Select Case Utility.g_Year - 2024
                 Case 2
-                    myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "\IL_941_26.JPG")
+                    myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "IL_941_26.JPG")
                 Case 1
                     myImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_941_25_1.GetHbitmap)
                 Case 0
@@ -278,7 +278,7 @@ Partial Class IL_941_24
             C1PdfDocument1.NewPage()
             Select Case Utility.g_Year - 2024
                 Case 2
-                    myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "\IL_941_26_2.JPG")
+                    myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "IL_941_26_2.JPG")
                 Case 1
                     myImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_941_25_2.GetHbitmap)
                 Case 0

@@ -55,7 +55,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Call GetAdobeReaderSetup()         'Get Adobe Reader Setup
         Call Update_Payroll_Tables()       'Update Payroll Tables
-        g_strPayrollImagePath = System.Windows.Forms.Application.StartupPath & "\PayrollImages\"
+        g_strPayrollImagePath = IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PayrollImages") & IO.Path.DirectorySeparatorChar
 
 
         ' The expiry day itself is still valid because the test is strictly greater. If

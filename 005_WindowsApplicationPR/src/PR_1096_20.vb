@@ -129,6 +129,7 @@ Partial Class PR_1096_20
         ' cleared first.
         C1PdfDocument1.Clear()
         Dim m_PdfPathName As String = g_strDatabasePath + g_strMyCompanyID + "\OverlayTestPdf\"
+        If Not IO.Directory.Exists(m_PdfPathName) Then IO.Directory.CreateDirectory(m_PdfPathName)
         ' Set before the Try so the Finally block can always test the path.
         strSampleOutput = String.Empty
         strSampleOutput = m_PdfPathName + "ISR_Overlay.pdf"
@@ -230,6 +231,7 @@ Partial Class PR_1096_20
         C1PdfDocument1.Clear()
 
         Dim m_PdfPathName As String = g_strDatabasePath + g_strMyCompanyID + "\OverlayTestPdf\"
+        If Not IO.Directory.Exists(m_PdfPathName) Then IO.Directory.CreateDirectory(m_PdfPathName)
         Dim strSampleOutput = String.Empty
 
         strSampleOutput = m_PdfPathName + "ISR_Overlay.pdf"

@@ -262,6 +262,7 @@ Friend Class PR_1096_26
 
         Dim FoldPath As String = g_strDatabasePath & g_strMyCompanyID & "\Payroll\TaxForms\"
         Dim strNamePDF As String = FoldPath & "Form1096.pdf"
+        If Not IO.Directory.Exists(FoldPath) Then IO.Directory.CreateDirectory(FoldPath)
 
         Try
             ' The page image is drawn first so the text lands on top of it. For years other than

@@ -17,7 +17,7 @@ Partial Class PR_940_23
     Dim myTextBoxArray5() As TextBox
     Dim myTextBoxArray6() As TextBox
     Dim myTextBoxArray7() As TextBox
-    Dim myDoubleMonthArray() As Decimal
+    Dim myDoubleMonthArray() As Decimal = {0D, 0D, 0D, 0D}
     ''' <summary>
     ''' Fills the return boxes for g_Year. Any exception stops the remaining steps, and boxes
     ''' already filled keep their new values.

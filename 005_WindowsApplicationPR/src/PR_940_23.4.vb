@@ -27,6 +27,7 @@ Partial Class PR_940_23
         ' yields the database path, the company ID, then \Form\940_23.pdf.
         Dim strTempStorage As String = g_strDatabasePath + g_strMyCompanyID + "\Form\"
         Dim FileSave As String = strTempStorage + "940_23.pdf"
+        If Not Directory.Exists(strTempStorage) Then Directory.CreateDirectory(strTempStorage)
 
         ' Mid is 1-based, so this reads the 13th character of g_strCustomerModules. A shorter
         ' string gives "" and the option stays off.

@@ -40,8 +40,8 @@ Partial Friend Class PR_940_25
             Select Case Val(g_Year)
 
                 Case Is = 2025
-                    If My.Computer.FileSystem.FileExists(g_strPayrollImagePath + "\25_f940_sa.jpg") Then
-                        img2 = Image.FromFile(g_strPayrollImagePath + "\25_f940_sa.jpg")
+                    If My.Computer.FileSystem.FileExists(g_strPayrollImagePath + "25_f940_sa.jpg") Then
+                        img2 = Image.FromFile(g_strPayrollImagePath + "25_f940_sa.jpg")
                     Else
                         img2 = Image.FromHbitmap(My.Resources._25_f940_sa.GetHbitmap())
                     End If
@@ -203,8 +203,8 @@ Partial Friend Class PR_940_25
             Select Case Val(g_Year)
 
                 Case Is = 2025
-                    If My.Computer.FileSystem.FileExists(g_strPayrollImagePath + "\25_f940_v.jpg") Then
-                        img2 = Image.FromFile(g_strPayrollImagePath + "\25_f940_v.jpg")
+                    If My.Computer.FileSystem.FileExists(g_strPayrollImagePath + "25_f940_v.jpg") Then
+                        img2 = Image.FromFile(g_strPayrollImagePath + "25_f940_v.jpg")
                     Else
                         img2 = Image.FromHbitmap(My.Resources._25_f940_v.GetHbitmap())
                     End If

@@ -46,8 +46,8 @@ Partial Friend Class PR_940_26
             ' 50,000 less 20,000 gives 30,000, which is then multiplied by g_dblRateFUTA.
             TextBox19.Text = FormatNumber(Decimal.Parse(TextBox28.Text) - Decimal.Parse(TextBox18.Text), 2)
             TextBox20.Text = FormatNumber(Decimal.Parse(TextBox19.Text) * g_dblRateFUTA, 2)
-            TextBox21.Text = "Rate_4409_Ven_bust"
-            TextBox22.Text = "Rate_4409_Contra_Costa"
+            TextBox21.Text = "0"    'Excess SUTA/UI Contributions (enter a negative value)
+            TextBox22.Text = "0"    'State UI Contributions (if this is your only state, see instructions)
             TotalsubjWage = 0
             rate = 0
             subjTax = 0

@@ -190,6 +190,7 @@ Partial Class PR_941_23
 
         Dim strDocFileName As String
         strDocFileName = g_strDatabasePath + g_strMyCompanyID + "\941_Files\941Information.pdf"
+        If Not IO.Directory.Exists(g_strDatabasePath + g_strMyCompanyID + "\941_Files") Then IO.Directory.CreateDirectory(g_strDatabasePath + g_strMyCompanyID + "\941_Files")
 
         Try
             ' Position 13 of the module string turns on the filing data file prompt. Mid is

@@ -58,8 +58,8 @@ Partial Friend Class PR_941_24
                 Case 2025
                     ' For 2025 a bitmap in the payroll image folder takes precedence over the
                     ' embedded resource; 2024 always uses the resource.
-                    If My.Computer.FileSystem.FileExists(g_strPayrollImagePath & "\f941_V_25.bmp") = True Then
-                        oImage = Drawing.Image.FromFile(g_strPayrollImagePath & "\f941_V_25.bmp")
+                    If My.Computer.FileSystem.FileExists(g_strPayrollImagePath & "f941_V_25.bmp") = True Then
+                        oImage = Drawing.Image.FromFile(g_strPayrollImagePath & "f941_V_25.bmp")
                     Else
                         oImage = Drawing.Image.FromHbitmap(My.Resources.f941_V_25.GetHbitmap)
                     End If

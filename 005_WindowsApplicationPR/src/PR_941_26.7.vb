@@ -70,9 +70,9 @@ Partial Friend Class PR_941_26
             ' empty Catch.
             Select Case Utility.g_Year
                 Case 2026   '20140128
-                    imageSignature3 = Image.FromFile(Utility.g_strPayrollImagePath & "\PR_D_2013_922_p2.png")
+                    imageSignature3 = Image.FromFile(Utility.g_strPayrollImagePath & "PR_D_2013_922_p2.png")
                 Case 2027
-                    imageSignature3 = Image.FromFile(Utility.g_strPayrollImagePath & "\PR_D_2013_922_p2_Ver3.png")
+                    imageSignature3 = Image.FromFile(Utility.g_strPayrollImagePath & "PR_D_2013_922_p2_Ver3.png")
 
             End Select
 

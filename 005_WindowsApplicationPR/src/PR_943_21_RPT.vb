@@ -44,6 +44,7 @@ Partial Friend Class PR_943_21
         ' writes its own copy.
         Dim FilePath As String = g_strDatabasePath & g_strMyCompanyID & "\report\"
         Dim FilePath_For_PDF As String = FilePath & "PR_943_21.pdf"
+        If Not IO.Directory.Exists(FilePath) Then IO.Directory.CreateDirectory(FilePath)
         Try
             PrintPage_1()
             PrintPage_2()

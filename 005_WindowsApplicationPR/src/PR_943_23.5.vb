@@ -17,6 +17,7 @@ Partial Friend Class PR_943_23
 
         Dim strCompanyMstMDBPath As String = g_strDatabasePath & g_strMyCompanyID & "\Data\CompanyMst.mdb"
         Dim strFilename As String = strCompanyMstMDBPath & "\Data\" & "Output.pdf"
+        If Not IO.Directory.Exists(strCompanyMstMDBPath & "\Data") Then IO.Directory.CreateDirectory(strCompanyMstMDBPath & "\Data")
         Try
             PrintPage_1()
             PrintPage_2()

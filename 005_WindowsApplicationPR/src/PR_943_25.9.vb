@@ -70,7 +70,7 @@ Partial Class PR_943_25
                     ' a file under g_strPayrollImagePath.
                     image1 = Bitmap.FromHbitmap(My.Resources._26_f943_2.GetHbitmap)
                 Case 2025
-                    image1 = Bitmap.FromFile(g_strPayrollImagePath & "\f943_270724.jpg")
+                    image1 = Bitmap.FromFile(g_strPayrollImagePath & "f943_270724.jpg")
             End Select
 
             C1PdfDocument1.DrawImage(image1, C1PdfDocument1.PageRectangle)
@@ -276,7 +276,7 @@ Partial Class PR_943_25
                     ' from g_strPayrollImagePath.
                     image4 = Bitmap.FromHbitmap(My.Resources._26_f943_v.GetHbitmap)
                 Case 2025
-                    image4 = Bitmap.FromFile(g_strPayrollImagePath & "\f943_270724v.jpg")
+                    image4 = Bitmap.FromFile(g_strPayrollImagePath & "f943_270724v.jpg")
             End Select
 
             C1PdfDocument1.DrawImage(image4, C1PdfDocument1.PageRectangle)

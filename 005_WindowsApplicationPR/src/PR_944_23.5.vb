@@ -311,7 +311,7 @@ Partial Friend Class PR_944_23
             C1PdfDocument1.NewPage()
             ' The background image is loaded only for 2023.
             If Utility.g_Year = 2023 Then
-                img = Image.FromFile(Utility.g_strPayrollImagePath + "\PR_Gov_944_2023v.jpg")
+                img = Image.FromFile(Utility.g_strPayrollImagePath + "PR_Gov_944_2023v.jpg")
             End If
 
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

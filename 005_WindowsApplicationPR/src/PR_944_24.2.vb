@@ -325,6 +325,7 @@ Partial Friend Class PR_944_24
         ' concatenation.
         Dim strSignFolder As String = g_strDatabasePath & g_strMyCompanyID & "\SignaturePic\"
         Dim strPDFFileName As String = strSignFolder & "941.pdf"
+        If Not IO.Directory.Exists(strSignFolder) Then IO.Directory.CreateDirectory(strSignFolder)
 
         Try
             Call PrintPage_1()

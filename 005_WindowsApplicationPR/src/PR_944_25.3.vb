@@ -75,7 +75,7 @@ Partial Class PR_944_25
             ' Only the 2025 image path is loaded here, so any other g_Year leaves imgPayroll as
             ' Nothing.
             If g_Year = 2025 Then
-                imgPayroll = Image.FromFile(g_strPayrollImagePath & "\payroll_944_2_2025.jpg")
+                imgPayroll = Image.FromFile(g_strPayrollImagePath & "payroll_944_2_2025.jpg")
             End If
             Me.C1PdfDocument1.DrawImage(imgPayroll, Me.C1PdfDocument1.PageRectangle)
             ' Text is centred vertically in a 25-unit band that starts at the scaled top of the
@@ -268,7 +268,7 @@ Partial Class PR_944_25
             Dim imgPayroll As Image = Nothing
             Me.C1PdfDocument1.NewPage()
             If g_Year = 2025 Then
-                imgPayroll = Image.FromFile(g_strPayrollImagePath & "\payment_2025.jpg")
+                imgPayroll = Image.FromFile(g_strPayrollImagePath & "payment_2025.jpg")
             End If
             Me.C1PdfDocument1.DrawImage(imgPayroll, Me.C1PdfDocument1.PageRectangle)
             str.LineAlignment = StringAlignment.Center

@@ -202,6 +202,7 @@ Friend Class PR_W2GUReport
         Next
 
         Dim asFileName = g_strDatabasePath & g_strMyCompanyID & "\Reports\PayrollReport.pdf"
+        If Not IO.Directory.Exists(g_strDatabasePath & g_strMyCompanyID & "\Reports") Then IO.Directory.CreateDirectory(g_strDatabasePath & g_strMyCompanyID & "\Reports")
         Dim filename As String = asFileName & ".PDF"
 
         Try
