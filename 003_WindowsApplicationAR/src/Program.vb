@@ -1,6 +1,8 @@
 Imports System.Data.Common
 Imports System.IO
 
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("AR.Tests")>
+
 ''' <summary>
 ''' The start of Accounts Receivable. The host that chose the company and the licence filled
 ''' MainFormAR's public fields; here they come from the command line, in this order:
