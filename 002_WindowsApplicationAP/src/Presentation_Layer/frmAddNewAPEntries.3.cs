@@ -387,12 +387,13 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             string strValue = string.Empty;
             // The account cell is checked before the department cell, so a row missing both
-            // reports the account first.
+            // reports the account first. A company without departments enters lines without one
+            // (the amount column then moves on to the next row).
             if (grd[row, 4] == null || grd[row, 4].Equals(""))
             {
                 strValue = "acctName";
             }
-            else if (grd[row, 2] == null || grd[row, 2].Equals(""))
+            else if (depts.Count != 0 && (grd[row, 2] == null || grd[row, 2].Equals("")))
             {
                 strValue = "department";
             }
