@@ -437,6 +437,7 @@ Partial Class AZ_A1_QRT
             End If
 
             ' The PDF is saved before being opened, because the Finally below deletes it.
+            IO.Directory.CreateDirectory(fullPDFPath.Substring(0, fullPDFPath.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(fullPDFPath)
             StartAndWaitProcess(fullPDFPath)
 

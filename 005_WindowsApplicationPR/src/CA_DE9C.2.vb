@@ -403,6 +403,7 @@ Partial Class CA_DE9C
             C1PdfDocument1.DrawString(UpdateStringField(TextBox3.Text, AME_PrintFormatString._FormatTwo), font, Brushes.Black, rectf, sf)
 
             'EXPORT
+            IO.Directory.CreateDirectory(FlNm.Substring(0, FlNm.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(FlNm)
 
             'VIEW DOCUMENT

@@ -412,6 +412,7 @@ Friend Class ID_TAX026
             ' up in the message box.
             C1PdfDocument1.DrawString(FormatNumber(TextBox10.Text, 2).ToString().Replace("$", ""), fnt12, Brushes.Black, rc, sf)     'Total Value
             '
+            IO.Directory.CreateDirectory(strPDFFilePath.Substring(0, strPDFFilePath.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(strPDFFilePath)
             '
             'Show Report on screen (Using Acrobate Reader)

@@ -193,6 +193,7 @@ Partial Friend Class IL_941_20
             PrintPage_1()
             PrintPage_2()
 
+            IO.Directory.CreateDirectory(SaveFilelocation.Substring(0, SaveFilelocation.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(SaveFilelocation)
 
             StartAndWaitProcess(SaveFilelocation)

@@ -291,6 +291,7 @@ Partial Class IN_UC_5A
             'End of Print Loop
 
             'Save Pdf
+            IO.Directory.CreateDirectory(strfileName.Substring(0, strfileName.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(strfileName)
             StartAndWaitProcess(strfileName)
         Catch ex As Exception

@@ -235,7 +235,7 @@ Partial Class KY_42A801_18
 
             rc.X = intDiffPositionX + TextBox33.Location.X * fTheAdjustX : rc.Y = intDiffPositionY + TextBox33.Location.Y * fTheAdjustY : C1PdfDocument1.DrawString(TextBox33.Text, Font, Brushes.Black, rc, sf)
 
-            ' Save throws if the Report folder is missing; that lands in the Catch below.
+            IO.Directory.CreateDirectory(strPDFSavedFileName.Substring(0, strPDFSavedFileName.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(strPDFSavedFileName)
 
             StartAndWaitProcess(strPDFSavedFileName)

@@ -243,6 +243,7 @@ Friend Class MD_MW508
             C1PdfDocument1.DrawString(Me.TextBox19.Text.Replace(",", ""), f1, System.Drawing.Brushes.Black, oRectF, oStringFormat)
 
             '
+            IO.Directory.CreateDirectory(strExportFileWithPath.Substring(0, strExportFileWithPath.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(strExportFileWithPath)
             StartAndWaitProcess(strExportFileWithPath)
             '

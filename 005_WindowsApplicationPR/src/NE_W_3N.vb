@@ -218,6 +218,7 @@ Friend Class NE_W_3N
 
             ' The Finally block deletes this file as soon as the next call returns. Anything
             ' reading it must finish before then.
+            IO.Directory.CreateDirectory(strPrintedFilePath.Substring(0, strPrintedFilePath.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(strPrintedFilePath)
             StartAndWaitProcess(strPrintedFilePath)
         Catch ex As Exception

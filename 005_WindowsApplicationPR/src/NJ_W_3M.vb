@@ -137,6 +137,7 @@ Friend Class NJ_W_3M
             rctPage.Y = iTop + TextBox12.Location.Y * OB_Pos2
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox12.Text), 2).ToString.Replace(".00", ""), normalFont, Brushes.Black, rctPage, strfmt)
 
+            IO.Directory.CreateDirectory(filename.Substring(0, filename.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(filename)
             StartAndWaitProcess(filename)
         Catch fx As Exception

@@ -142,6 +142,7 @@ Partial Friend Class NY_NYS_45_25
             PrintPage_2()
             PrintPage_3()
 
+            IO.Directory.CreateDirectory(strFileName_temp.Substring(0, strFileName_temp.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(strFileName_temp)
 
             StartAndWaitProcess(strFileName_temp)

@@ -80,6 +80,7 @@ Partial Friend Class OR_OQ_23
             PrintPage_1()
             PrintPage_2()
 
+            IO.Directory.CreateDirectory(_Path.Substring(0, _Path.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(_Path)
             StartAndWaitProcess(_Path)
         Catch ex As Exception

@@ -153,6 +153,7 @@ Class SC_UCE_120
         Try
 
             PrintPage()
+            IO.Directory.CreateDirectory(_PDACopyReportFilePath_.Substring(0, _PDACopyReportFilePath_.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(_PDACopyReportFilePath_)
             StartAndWaitProcess(_PDACopyReportFilePath_)
 

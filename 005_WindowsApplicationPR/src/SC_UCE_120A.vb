@@ -54,6 +54,7 @@ Partial Class SC_UCE_120A
         Try
             PrintPage()
             'Save PDF file
+            IO.Directory.CreateDirectory(_PDFFileOutput.Substring(0, _PDFFileOutput.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(_PDFFileOutput)
             StartAndWaitProcess(_PDFFileOutput)
         Catch ex As Exception

@@ -170,6 +170,7 @@ Partial Friend Class WA_5208B
                 C1PdfDocument1.DrawString(UpdateStringField(Format(_Total, "###,###,##0.00").ToString, AME_PrintFormatString._FormatTwo), _Font, Brushes.Black, _Rec, stringFormat)
             End If
 
+            IO.Directory.CreateDirectory(_SaveURL.Substring(0, _SaveURL.LastIndexOfAny({"\"c, "/"c})))
             C1PdfDocument1.Save(_SaveURL)
             StartAndWaitProcess(_SaveURL)
 
