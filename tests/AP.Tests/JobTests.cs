@@ -198,7 +198,7 @@ namespace AP.Tests
                 var w = Company.Window<frmAPPurgePayables>();
                 Date(w, "dateToPurge", DateTime.Today.AddDays(1));
                 Company.Press(w, "btnPurge");
-                Company.Until(() => { using (var db = co.Context()) return !db.AP_Payments.Any(); });
+                Company.Until(() => !Company.Field<System.ComponentModel.BackgroundWorker>(w, "backgroundWorker1").IsBusy);
 
                 using (var db = co.Context())
                 {
@@ -224,14 +224,14 @@ namespace AP.Tests
 
                 co.Ribbon("rbDatabaseMaintenance");
                 var w = Company.Window<frmAPDatabaseMaintenanceNew>();
-                string log = null;
                 Company.Answering(f => Company.Press(f, Company.Message(f) != null && Company.All(f).OfType<Button>().Any(b => b.Text.Replace("&", "") == "No") ? "No" : "OK"), () =>
                 {
                     Company.Press(w, "btnStart");
-                    Company.Until(() => (log = Directory.GetFiles(co.Folder, "01*").FirstOrDefault()) != null);
+                    Company.Until(() => !Company.Field<System.ComponentModel.BackgroundWorker>(w, "backgroundWorker1").IsBusy);
                 });
 
-                string text = File.ReadAllText(log);
+                // The log is written beside the company folders, named after the company id.
+                string text = File.ReadAllText(Directory.GetFiles(co.Folder, "01*").Single());
                 Assert.Contains("INV-2", text);
                 Assert.DoesNotContain("INV-1", text);
             }

@@ -104,7 +104,7 @@ namespace AP.Tests
                 var w = Company.Window<frmAPPurgePayables>();
                 Company.Field<C1DateEdit>(w, "dateToPurge").Value = DateTime.Today.AddDays(1);
                 Company.Press(w, "btnPurge");
-                Company.Until(() => { using (var db = co.Context()) return db.AP_Ledger.Count() == 1; });
+                Company.Until(() => !Company.Field<System.ComponentModel.BackgroundWorker>(w, "backgroundWorker1").IsBusy);
 
                 using (var db = co.Context())
                 {
