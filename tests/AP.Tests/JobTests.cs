@@ -37,6 +37,70 @@ namespace AP.Tests
             }
         }
 
+        /// <summary>A fresh company whose start prompt makes the chart with the chosen option and window.</summary>
+        static Company Chart(string option, Action<Form> chartWindow, Action<Company> before = null)
+        {
+            var co = new Company();
+            before?.Invoke(co);
+            co.Start(f =>
+            {
+                if ((Company.Message(f) ?? "").StartsWith("No Chart of Accounts found")) Company.Press(f, "Yes");
+                else if (f is frmSetupCOAOptions) { Company.Field<RadioButton>(f, option).Checked = true; Company.Press(f, "btnOk"); }
+                else if (f is frmCreateCOAFromTemplates || f is frmCreateYourOwnCOA || f is frmImportAccounts) chartWindow(f);
+                else Company.DefaultChart(f);
+            });
+            return co;
+        }
+
+        static void Commit(Form f, string combo, string handler, int index)
+        {
+            var cmb = Company.Field<C1.Win.C1List.C1Combo>(f, combo);
+            cmb.SelectedIndex = index;
+            f.GetType().GetMethod(handler, System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(f, new object[] { cmb, EventArgs.Empty });
+        }
+
+        [Fact]
+        public void ChartOfAccounts_FromATemplate()
+        {
+            using (var co = Chart("rbTemplateCOA", f => { Commit(f, "cmbCOATemplates", "cmbCOATemplates_SelectionChangeCommitted", 1); Company.Press(f, "btnSave"); }))
+            using (var db = co.Context())
+            {
+                Assert.Equal(12, db.GL_GroupChartOfAccounts.Count());
+                Assert.Equal(24, db.GL_ChartOfAccounts.Count());
+                Assert.Single(db.GL_Setup);
+            }
+        }
+
+        [Fact]
+        public void ChartOfAccounts_YourOwnGroups()
+        {
+            using (var co = Chart("rbYourOwnCOA", f => { Company.Press(f, "btnSetDefault"); Company.Press(f, "btnSave"); }))
+            using (var db = co.Context())
+            {
+                Assert.Equal(12, db.GL_GroupChartOfAccounts.Count());
+                Assert.Empty(db.GL_ChartOfAccounts);
+                Assert.Single(db.GL_Setup);
+            }
+        }
+
+        [Fact]
+        public void ChartOfAccounts_ImportedFromAnotherCompanyOfTheDataFolder()
+        {
+            using (var other = Company.WithChart())
+            using (var co = Chart("rbImportCOA", f => { Commit(f, "cmbBusinessId", "cmbBusinessId_SelectionChangeCommitted", 0); Company.Press(f, "btnSave"); }, c =>
+            {
+                using (var db = other.Context()) { db.Main_BusinessInfo.InsertOnSubmit(new Main_BusinessInfo { BusinessID = "02", BusinessName = "Other Co" }); db.SubmitChanges(); }
+                Directory.CreateDirectory(Path.Combine(c.Folder, "02"));
+                File.Copy(other.DatabaseFile, Path.Combine(c.Folder, "02", "MyDatabase.sdf"));
+            }))
+            using (var db = co.Context())
+            using (var source = other.Context())
+            {
+                Assert.Equal(source.GL_ChartOfAccounts.OrderBy(a => a.AccountNumber).Select(a => a.AccountName).ToList(),
+                             db.GL_ChartOfAccounts.OrderBy(a => a.AccountNumber).Select(a => a.AccountName).ToList());
+            }
+        }
+
         [Fact]
         public void APOptions_SavesThePayablesAccountAndThePostingBasis()
         {
