@@ -20,7 +20,7 @@ Partial Module Module_Main
     ' their state boxes at the same positions.
     Friend listState As Object = New List(Of String)({"AK", "AL", "AR", "AZ", "CA", "CO", "CT", "DC", "DE", "FL", "GA", "HI", "IA", "ID", "IL", "IN", "KS", "KY", "LA", "MA", "MD", "ME", "MI", "MN", "MO", "MS", "MT", "NC", "ND", "NE", "NH", "NJ", "NM", "NV", "NY", "OH", "OK", "OR", "PA", "RI", "SC", "SD", "TN", "TX", "UT", "VA", "VT", "WA", "WI", "WV", "WY", "PR", "VI"})
 
-    ''' <summary>The names of the states with local tax, asked by the forms under several names.</summary>
+    ''' <summary>A list of states (names or codes), asked by the forms under several names.</summary>
     Friend Class StateLocalTaxList
         Inherits List(Of String)
         Public Sub New(ByVal states As IEnumerable(Of String))
@@ -40,6 +40,9 @@ Partial Module Module_Main
                 Return Contains(strState)
             End Get
         End Property
+        Public Function SmartContains(ByVal strState As String) As Boolean
+            Return Contains(strState)
+        End Function
     End Class
 
     ''' <summary>

@@ -14,7 +14,29 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_Main
 
     Friend listSortOrder As Object = New List(Of String)({"Employee Number", "Employee Name"})
-    Friend listSortOrderCheckRegister As Object, listAmountType As Object, listFederalAdditionalAmountType As Object, listStateAdditionalAmountType As Object, listPreTaxTypeCalculation As Object, listMiscDedTypeCalculation, listEmploeeClass As Object, listEmploeeType As Object, listEmploeeMaritalStatus As Object, listPayMethod As Object, listPayPeriod, listPayWeeks As Object, listPayPeriodInYear As Object, listPreTaxType As Object, listPreTaxHandlingMethod As Object, listBox12_W2 As Object
+    Friend listSortOrderCheckRegister As Object = New List(Of String)({"Check Number", "Check Date", "Employee Name"})
+    ' FWTType/SWTType: 0 an amount, 1 a percent (CalculateFederalWithholding_Check).
+    Friend listAmountType As Object = New List(Of String)({"Amount", "Percent"})
+    ' FWTFixedAmount/SWTFixedAmount: the withholding modes 0 to 4 of the *Withholding_Check functions.
+    Friend listFederalAdditionalAmountType As Object = New List(Of String)({"Regular Withholding", "Fixed Amount", "Regular Plus Additional", "Regular Plus Percent of Gross", "Percent of Gross"})
+    Friend listStateAdditionalAmountType As Object = New List(Of String)({"Regular Withholding", "Fixed Amount", "Regular Plus Additional", "Regular Plus Percent of Gross", "Percent of Gross"})
+    ' The pay method, pre-tax and misc. deduction calculation texts the employee screens compare
+    ' their cells with when they save (PR_Employee.3), in the order of the codes they store.
+    Friend listPreTaxTypeCalculation As Object = New List(Of String)({StringResources.StringDecoder.GetString(969512), StringResources.StringDecoder.GetString(969534), StringResources.StringDecoder.GetString(969572), StringResources.StringDecoder.GetString(969614)})
+    Friend listMiscDedTypeCalculation As Object = New List(Of String)({StringResources.StringDecoder.GetString(969760), StringResources.StringDecoder.GetString(969782), StringResources.StringDecoder.GetString(969800), StringResources.StringDecoder.GetString(969838), StringResources.StringDecoder.GetString(969880)})
+    Friend listPayMethod As Object = New List(Of String)({StringResources.StringDecoder.GetString(969338), StringResources.StringDecoder.GetString(969354), StringResources.StringDecoder.GetString(969370), StringResources.StringDecoder.GetString(969394)})
+    Friend listEmploeeClass As Object = New List(Of String)({"Regular", "Officer", "Part-Time", "Seasonal", "Owner"})
+    ' PR_EmployeeType: 941, 942, 943 employees and 1099 contractors.
+    Friend listEmploeeType As Object = New List(Of String)({"941 Employee", "942 Household Employee", "943 Agricultural Employee", "1099 Contractor"})
+    ' Filing status: 1 single, 3 head of household, others married (GetNewFederalTaxRate).
+    Friend listEmploeeMaritalStatus As Object = New List(Of String)({"Married", "Single", "Married Filing Separately", "Head of Household"})
+    ' The pay periods GetNumberOfPayPeriodsPerYear knows, and their number in a year.
+    Friend listPayPeriod As Object = New List(Of String)({"Weekly", "Bi-weekly", "Semi-monthly", "Monthly", "Quarterly", "Semi-annual", "Annually", "Daily"})
+    Friend listPayPeriodInYear As Object = New List(Of Integer)({52, 26, 24, 12, 4, 2, 1, 260})
+    Friend listPayWeeks As Object = New List(Of String)({"1", "2", "3", "4", "5"})
+    Friend listPreTaxType As Object = New List(Of String)({"Section 125", "401(k)", "403(b)", "457(b)", "Other"})
+    Friend listPreTaxHandlingMethod As Object = New List(Of String)({"Amount", "Percent of Gross", "Percent of Net"})
+    Friend listBox12_W2 As Object = New List(Of String)({"D", "E", "F", "G", "H", "S", "AA", "BB", "DD", "EE", "W"})
 
 #Region "Private list items"
 

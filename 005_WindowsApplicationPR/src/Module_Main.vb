@@ -10,17 +10,20 @@ Imports Microsoft.SqlServer
 
 Partial Module Module_Main
 
-    Friend listRateTable_CT
-    Friend listRateTable_MD
-    Friend listRateTable_NJ
+    Friend listRateTable_CT = New List(Of String)({"A", "B", "C", "D", "E", "F"})
+    Friend listRateTable_MD = New List(Of String)({"Resident", "Nonresident"})
+    Friend listRateTable_NJ = New List(Of String)({"A", "B", "C", "D", "E"})
 
-
-    Friend listVacationAndSickType
-    Friend listStateDeposit
+    ' The accrual sets UpdateTableGridVacationAndSick lays out, by index.
+    Friend listVacationAndSickType = New List(Of String)({"Vacation Time", "Paid Sick Leave", "Sick and Jury Duty"})
+    Friend listStateDeposit = New List(Of String)({"State Withholding", "State Unemployment", "State Disability"})
     ''' <summary>
     ''' Each name in a comma-separated declaration without As is a separate Object field.
     ''' </summary>
-    Friend listMonth, listMonthAUX, listPRStdTaxesForOR
+    Friend listMonth = New List(Of String)({"January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"})
+    ' The months, then the four quarters.
+    Friend listMonthAUX = New List(Of String)({"January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December", "1st Quarter", "2nd Quarter", "3rd Quarter", "4th Quarter"})
+    Friend listPRStdTaxesForOR
     Friend listEmployeesReport
     Friend listATFPayInformation
     Friend listATFDedductionInformation
@@ -28,8 +31,9 @@ Partial Module Module_Main
     Friend listBox14_W2
     Friend listCopy_W2_Old, listCopy_W2_New, listCopy_W2_New_Year, listCopy_W2GU
     Friend list1099SpesialName
-    Friend listStateNoIncome
-    Friend listStateNoMinimumWageRequired
+    ' States with no tax on wages, and states with no minimum wage law of their own.
+    Friend listStateNoIncome = New StateLocalTaxList({"AK", "FL", "NV", "NH", "SD", "TN", "TX", "WA", "WY"})
+    Friend listStateNoMinimumWageRequired = New StateLocalTaxList({"AL", "LA", "MS", "SC", "TN"})
 
 
 End Module

@@ -22,6 +22,7 @@ Module Module_Start
         Application.SetCompatibleTextRenderingDefault(False)
         Dim frmMain As MainFormPR = CreateMainForm(args)
         CreateCompanyDatabase(frmMain.m_strConnectionString)
+        AddDefaultDescriptions(frmMain.m_strConnectionString)
         Application.Run(frmMain)
     End Sub
 
@@ -58,6 +59,37 @@ Module Module_Start
         Using db As New MyDatabaseContext(strConnectionString)
             db.CreateDatabase()
             db.Main_SystemInfo.InsertOnSubmit(New Main_SystemInfo With {.Id = 1, .AmeVersion = g_NewVersion, .CreateDate = Now})
+            db.SubmitChanges()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The descriptions the code names by number (PR_PayTypeDefault, PR_DeductionDefault,
+    ''' PR_TaxDepositTypeDefault, the fixed pay types up to 14 and deductions up to 25) and a pay
+    ''' type for each pay description, written once into a company database whose payroll
+    ''' descriptions are still empty (another program may have made the database).
+    ''' </summary>
+    Friend Sub AddDefaultDescriptions(ByVal strConnectionString As String)
+        Dim descriptions As String() = {"1 Regular Pay", "1 Vacation Pay", "1 Sick Pay", "1 Holiday Pay", "1 Cash Tips", "1 Charge Tips",
+            "1 Allocated Tips", "1 Bonus", "1 Fringe Benefits", "1 Commission", "1 Salary", "1 Other Pay", "1 Overtime", "1 Double Time",
+            "2 Federal Withholding", "2 Social Security", "2 Medicare", "2 Employer FICA", "2 FUTA", "2 State Withholding",
+            "2 State Other", "2 Local", "2 Other Local", "2 Student Loan Repayment", "2 Medicare Exempt", "",
+            "3 Federal Tax", "3 FICA", "3 FUTA", "3 Agricultural", "3 State Withholding", "3 State Other", "3 SUI",
+            "3 Other Employment Tax", "3 Local", "3 Other Local", "", "3 Federal Electronic Deposit", "3 FUTA Electronic Deposit",
+            "3 State Electronic Deposit"}
+        Using db As New MyDatabaseContext(strConnectionString)
+            If db.PR_Descriptions.Any Then Exit Sub
+            For i As Integer = 0 To descriptions.Length - 1
+                If descriptions(i).Length = 0 Then Continue For
+                db.ExecuteCommand("INSERT INTO PR_Descriptions (Id, CodeID, Description, CreateDate) VALUES ({0}, {1}, {2}, {3})",
+                                  i + 1, CShort(descriptions(i).Substring(0, 1)), descriptions(i).Substring(2), Today)
+                If descriptions(i).StartsWith("1 ") Then
+                    ' The pay type screen's defaults: every tax but the vacation accrual and family leave.
+                    db.PR_PayType.InsertOnSubmit(New PR_PayType With {.IdDescription = i + 1, .FWT = True, .FICA = True, .MED = True, .EFICA = True,
+                        .EMED = True, .FUTA = True, .SWT = True, .SDI = True, .SUI = True, .Local = True, .OLocal = True, .WC = True,
+                        .AccrueVacation = False, .FML = False, .AllowChange = True, .PayTypeFlagInfo = CInt(BinaryToDecimal("11111111111100")), .CreateDate = Now})
+                End If
+            Next
             db.SubmitChanges()
         End Using
     End Sub

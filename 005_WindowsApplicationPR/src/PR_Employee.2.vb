@@ -36,25 +36,25 @@ Partial Class PR_Employee
                     ' from the grids. The figures sit in column 1, and the row number picks the
                     ' item.
                     If IsNothing(Me.C1FlexGrid5(1, 1)) = True Then
-                        .VacationTotal_Last = 0
+                        .Value1 = 0
                     Else
                         ' IIf evaluates both branches, so ConvertHoursToMinutes is called on the
                         ' cell text even when it is empty. It must accept an empty string without
                         ' failing.
-                        .VacationTotal_Last = IIf(Me.C1FlexGrid5(1, 1).ToString.Length > 0, ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString), 0)
+                        .Value1 = IIf(Me.C1FlexGrid5(1, 1).ToString.Length > 0, ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString), 0)
                         If Me.C1FlexGrid5(1, 1).ToString.Length > 0 Then
-                            .VacationTotal_Hours = ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString)
+                            .Value1 = ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString)
                         Else
-                            .VacationTotal_Hours = 0
+                            .Value1 = 0
                         End If
                     End If
 
                     If IsNothing(Me.C1FlexGrid5(2, 1)) = True Then
-                        .VacationUsed_Last = 0
+                        .Value2 = 0
                     ElseIf Me.C1FlexGrid5(2, 1).ToString.Length > 0 Then
-                        .VacationUsed_Last = ConvertHoursToMinutes(Me.C1FlexGrid5(2, 1).ToString)
+                        .Value2 = ConvertHoursToMinutes(Me.C1FlexGrid5(2, 1).ToString)
                     Else
-                        .VacationUsed_Last = 0
+                        .Value2 = 0
                     End If
 
                     ' ComboBox19 decides which months are written. Index 0 writes May to July,
@@ -62,45 +62,44 @@ Partial Class PR_Employee
                     ' index of -1 also passes this test.
                     If ComboBox19.SelectedIndex < 2 Then
                         If IsNothing(Me.C1FlexGrid5(3, 1)) = True Then
-                            .VacationUsed_May = 0
+                            .Value3 = 0
                         ElseIf Me.C1FlexGrid5(3, 1).ToString.Length > 0 Then
-                            .VacationUsed_May = ConvertHoursToMinutes(Me.C1FlexGrid5(3, 1).ToString)
+                            .Value3 = ConvertHoursToMinutes(Me.C1FlexGrid5(3, 1).ToString)
                         Else
-                            .VacationUsed_May = 0
+                            .Value3 = 0
                         End If
                         If IsNothing(Me.C1FlexGrid5(4, 1)) = True Then
-                            .VacationUsed_June = 0
+                            .Value4 = 0
                         ElseIf Me.C1FlexGrid5(4, 1).ToString.Length > 0 Then
-                            .VacationUsed_June = ConvertHoursToMinutes(Me.C1FlexGrid5(4, 1).ToString)
+                            .Value4 = ConvertHoursToMinutes(Me.C1FlexGrid5(4, 1).ToString)
                         Else
-                            .VacationUsed_June = 0
+                            .Value4 = 0
                         End If
                         If IsNothing(Me.C1FlexGrid5(5, 1)) = True Then
-                            .VacationUsed_July = 0
+                            .Value5 = 0
                         ElseIf Me.C1FlexGrid5(5, 1).ToString.Length > 0 Then
-                            .VacationUsed_July = ConvertHoursToMinutes(Me.C1FlexGrid5(5, 1).ToString)
+                            .Value5 = ConvertHoursToMinutes(Me.C1FlexGrid5(5, 1).ToString)
                         Else
-                            .VacationUsed_July = 0
+                            .Value5 = 0
                         End If
                     End If
                     ' Only index 1 writes Dec. For other indexes a new row keeps the entity's
                     ' default there.
                     If ComboBox19.SelectedIndex = 1 Then
                         If IsNothing(Me.C1FlexGrid5(6, 1)) = True Then
-                            .VacationUsed_Dec = 0
+                            .Value6 = 0
                         ElseIf Me.C1FlexGrid5(6, 1).ToString.Length > 0 Then
-                            .VacationUsed_Dec = ConvertHoursToMinutes(Me.C1FlexGrid5(6, 1).ToString)
+                            .Value6 = ConvertHoursToMinutes(Me.C1FlexGrid5(6, 1).ToString)
                         Else
-                            .VacationUsed_Dec = 0
+                            .Value6 = 0
                         End If
                     End If
-                    .SickTotal_Last = 0
+                    .Value7 = 0
 
-                    ' On the vacation row, SickUsed_May stores the CheckBox28 state instead of an
-                    ' hour figure. The sick row stores CheckBox32 in VacationUsed_May the same
-                    ' way, so readers must use VacationTime to tell what a field means.
-                    .SickUsed_May = IIf(CheckBox28.Checked, True, False)
-                    .DateSaved = Now
+                    ' Each row keeps its grid's figures in Value1 to Value6 (rows 1 to 6) and its
+                    ' check box (CheckBox28 here, CheckBox32 on the sick row) in AllowedAccrue.
+                    .AllowedAccrue = IIf(CheckBox28.Checked, True, False)
+                    .CreateDate = Now
                 End With
                 db.PR_VacationAndSick.InsertOnSubmit(record_VacationAndSick)
 
@@ -110,64 +109,64 @@ Partial Class PR_Employee
                 record_VacationAndSick.VacationTime = False
                 rs = record_VacationAndSick
                 With rs
-                    ' On the sick row, VacationTotal_Last holds the current year when CheckBox29
-                    ' is checked, and 0 otherwise.
-                    .VacationTotal_Last = IIf(CheckBox29.Checked, Now.Year, 0)
+                    ' On the sick row, SelectedYear holds the current year when CheckBox29 is
+                    ' checked, and 0 otherwise.
+                    .SelectedYear = IIf(CheckBox29.Checked, Now.Year, 0)
 
                     If IsNothing(Me.C1FlexGrid6(1, 1)) = True Then
-                        .SickTotal_Hours = 0
+                        .Value1 = 0
                     ElseIf Me.C1FlexGrid6(1, 1).ToString.Length > 0 Then
-                        .SickTotal_Hours = ConvertHoursToMinutes(Me.C1FlexGrid6(1, 1).ToString)
+                        .Value1 = ConvertHoursToMinutes(Me.C1FlexGrid6(1, 1).ToString)
                     Else
-                        .SickTotal_Hours = 0
+                        .Value1 = 0
                     End If
 
                     If IsNothing(Me.C1FlexGrid6(2, 1)) = True Then
-                        .SickUsed_Last = 0
+                        .Value2 = 0
                     ElseIf Me.C1FlexGrid6(2, 1).ToString.Length > 0 Then
-                        .SickUsed_Last = ConvertHoursToMinutes(Me.C1FlexGrid6(2, 1).ToString)
+                        .Value2 = ConvertHoursToMinutes(Me.C1FlexGrid6(2, 1).ToString)
                     Else
-                        .SickUsed_Last = 0
+                        .Value2 = 0
                     End If
 
                     ' ComboBox18 selects the sick months by the same index rule that ComboBox19
                     ' applies to vacation.
                     If ComboBox18.SelectedIndex < 2 Then
                         If IsNothing(Me.C1FlexGrid6(3, 1)) = True Then
-                            .SickUsed_May = 0
+                            .Value3 = 0
                         ElseIf Me.C1FlexGrid6(3, 1).ToString.Length > 0 Then
-                            .SickUsed_May = ConvertHoursToMinutes(Me.C1FlexGrid6(3, 1).ToString)
+                            .Value3 = ConvertHoursToMinutes(Me.C1FlexGrid6(3, 1).ToString)
                         Else
-                            .SickUsed_May = 0
+                            .Value3 = 0
                         End If
                         If IsNothing(Me.C1FlexGrid6(4, 1)) = True Then
-                            .SickUsed_June = 0
+                            .Value4 = 0
                         ElseIf Me.C1FlexGrid6(4, 1).ToString.Length > 0 Then
-                            .SickUsed_June = ConvertHoursToMinutes(Me.C1FlexGrid6(4, 1).ToString)
+                            .Value4 = ConvertHoursToMinutes(Me.C1FlexGrid6(4, 1).ToString)
                         Else
-                            .SickUsed_June = 0
+                            .Value4 = 0
                         End If
                         If IsNothing(Me.C1FlexGrid6(5, 1)) = True Then
-                            .SickUsed_July = 0
+                            .Value5 = 0
                         ElseIf Me.C1FlexGrid6(5, 1).ToString.Length > 0 Then
-                            .SickUsed_July = ConvertHoursToMinutes(Me.C1FlexGrid6(5, 1).ToString)
+                            .Value5 = ConvertHoursToMinutes(Me.C1FlexGrid6(5, 1).ToString)
                         Else
-                            .SickUsed_July = 0
+                            .Value5 = 0
                         End If
                     End If
                     If ComboBox18.SelectedIndex = 1 Then
                         If IsNothing(Me.C1FlexGrid6(6, 1)) = True Then
-                            .SickUsed_Dec = 0
+                            .Value6 = 0
                         ElseIf Me.C1FlexGrid6(6, 1).ToString.Length > 0 Then
-                            .SickUsed_Dec = ConvertHoursToMinutes(Me.C1FlexGrid6(6, 1).ToString)
+                            .Value6 = ConvertHoursToMinutes(Me.C1FlexGrid6(6, 1).ToString)
                         Else
-                            .SickUsed_Dec = 0
+                            .Value6 = 0
                         End If
                     End If
-                    .VacationTotal_Hours = 0
+                    .Value7 = 0
 
-                    .VacationUsed_May = IIf(CheckBox32.Checked, True, False)
-                    .DateSaved = Now
+                    .AllowedAccrue = IIf(CheckBox32.Checked, True, False)
+                    .CreateDate = Now
                 End With
                 db.PR_VacationAndSick.InsertOnSubmit(record_VacationAndSick)
                 ' A single SubmitChanges sends both inserts together, so a failure leaves neither
@@ -179,113 +178,113 @@ Partial Class PR_Employee
                     ' The update branch repeats the insert rules field by field. A change to one
                     ' path has to be made in the other as well.
                     If record.VacationTime Then
-                        record.SickUsed_May = IIf(CheckBox28.Checked, True, False)
+                        record.AllowedAccrue = IIf(CheckBox28.Checked, True, False)
                         If IsNothing(Me.C1FlexGrid5(1, 1)) = True Then
-                            record.VacationTotal_Last = 0
+                            record.Value1 = 0
                         Else
-                            record.VacationTotal_Last = IIf(Me.C1FlexGrid5(1, 1).ToString.Length > 0, ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString), 0)
+                            record.Value1 = IIf(Me.C1FlexGrid5(1, 1).ToString.Length > 0, ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString), 0)
                             If Me.C1FlexGrid5(1, 1).ToString.Length > 0 Then
-                                record.VacationTotal_Hours = ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString)
+                                record.Value1 = ConvertHoursToMinutes(Me.C1FlexGrid5(1, 1).ToString)
                             Else
-                                record.VacationTotal_Hours = 0
+                                record.Value1 = 0
                             End If
                         End If
 
                         If IsNothing(Me.C1FlexGrid5(2, 1)) = True Then
-                            record.VacationUsed_Last = 0
+                            record.Value2 = 0
                         ElseIf Me.C1FlexGrid5(2, 1).ToString.Length > 0 Then
-                            record.VacationUsed_Last = ConvertHoursToMinutes(Me.C1FlexGrid5(2, 1).ToString)
+                            record.Value2 = ConvertHoursToMinutes(Me.C1FlexGrid5(2, 1).ToString)
                         Else
-                            record.VacationUsed_Last = 0
+                            record.Value2 = 0
                         End If
 
                         ' Months outside the selected range are not assigned here, so they keep
                         ' the values already stored.
                         If ComboBox19.SelectedIndex < 2 Then
                             If IsNothing(Me.C1FlexGrid5(3, 1)) = True Then
-                                record.VacationUsed_May = 0
+                                record.Value3 = 0
                             ElseIf Me.C1FlexGrid5(3, 1).ToString.Length > 0 Then
-                                record.VacationUsed_May = ConvertHoursToMinutes(Me.C1FlexGrid5(3, 1).ToString)
+                                record.Value3 = ConvertHoursToMinutes(Me.C1FlexGrid5(3, 1).ToString)
                             Else
-                                record.VacationUsed_May = 0
+                                record.Value3 = 0
                             End If
                             If IsNothing(Me.C1FlexGrid5(4, 1)) = True Then
-                                record.VacationUsed_June = 0
+                                record.Value4 = 0
                             ElseIf Me.C1FlexGrid5(4, 1).ToString.Length > 0 Then
-                                record.VacationUsed_June = ConvertHoursToMinutes(Me.C1FlexGrid5(4, 1).ToString)
+                                record.Value4 = ConvertHoursToMinutes(Me.C1FlexGrid5(4, 1).ToString)
                             Else
-                                record.VacationUsed_June = 0
+                                record.Value4 = 0
                             End If
                             If IsNothing(Me.C1FlexGrid5(5, 1)) = True Then
-                                record.VacationUsed_July = 0
+                                record.Value5 = 0
                             ElseIf Me.C1FlexGrid5(5, 1).ToString.Length > 0 Then
-                                record.VacationUsed_July = ConvertHoursToMinutes(Me.C1FlexGrid5(5, 1).ToString)
+                                record.Value5 = ConvertHoursToMinutes(Me.C1FlexGrid5(5, 1).ToString)
                             Else
-                                record.VacationUsed_July = 0
+                                record.Value5 = 0
                             End If
                         End If
                         If ComboBox19.SelectedIndex = 1 Then
                             If IsNothing(Me.C1FlexGrid5(6, 1)) = True Then
-                                record.VacationUsed_Dec = 0
+                                record.Value6 = 0
                             ElseIf Me.C1FlexGrid5(6, 1).ToString.Length > 0 Then
-                                record.VacationUsed_Dec = ConvertHoursToMinutes(Me.C1FlexGrid5(6, 1).ToString)
+                                record.Value6 = ConvertHoursToMinutes(Me.C1FlexGrid5(6, 1).ToString)
                             Else
-                                record.VacationUsed_Dec = 0
+                                record.Value6 = 0
                             End If
                         End If
 
                     Else
-                        record.VacationUsed_May = IIf(CheckBox32.Checked, True, False)
+                        record.AllowedAccrue = IIf(CheckBox32.Checked, True, False)
                         If IsNothing(Me.C1FlexGrid6(1, 1)) = True Then
-                            record.SickTotal_Hours = 0
+                            record.Value1 = 0
                         ElseIf Me.C1FlexGrid6(1, 1).ToString.Length > 0 Then
-                            record.SickTotal_Hours = ConvertHoursToMinutes(Me.C1FlexGrid6(1, 1).ToString)
+                            record.Value1 = ConvertHoursToMinutes(Me.C1FlexGrid6(1, 1).ToString)
                         Else
-                            record.SickTotal_Hours = 0
+                            record.Value1 = 0
                         End If
 
                         If IsNothing(Me.C1FlexGrid6(2, 1)) = True Then
-                            record.SickUsed_Last = 0
+                            record.Value2 = 0
                         ElseIf Me.C1FlexGrid6(2, 1).ToString.Length > 0 Then
-                            record.SickUsed_Last = ConvertHoursToMinutes(Me.C1FlexGrid6(2, 1).ToString)
+                            record.Value2 = ConvertHoursToMinutes(Me.C1FlexGrid6(2, 1).ToString)
                         Else
-                            record.SickUsed_Last = 0
+                            record.Value2 = 0
                         End If
 
                         If ComboBox18.SelectedIndex < 2 Then
                             If IsNothing(Me.C1FlexGrid6(3, 1)) = True Then
-                                record.SickUsed_May = 0
+                                record.Value3 = 0
                             ElseIf Me.C1FlexGrid6(3, 1).ToString.Length > 0 Then
-                                record.SickUsed_May = ConvertHoursToMinutes(Me.C1FlexGrid6(3, 1).ToString)
+                                record.Value3 = ConvertHoursToMinutes(Me.C1FlexGrid6(3, 1).ToString)
                             Else
-                                record.SickUsed_May = 0
+                                record.Value3 = 0
                             End If
                             If IsNothing(Me.C1FlexGrid6(4, 1)) = True Then
-                                record.SickUsed_June = 0
+                                record.Value4 = 0
                             ElseIf Me.C1FlexGrid6(4, 1).ToString.Length > 0 Then
-                                record.SickUsed_June = ConvertHoursToMinutes(Me.C1FlexGrid6(4, 1).ToString)
+                                record.Value4 = ConvertHoursToMinutes(Me.C1FlexGrid6(4, 1).ToString)
                             Else
-                                record.SickUsed_June = 0
+                                record.Value4 = 0
                             End If
                             If IsNothing(Me.C1FlexGrid6(5, 1)) = True Then
-                                record.SickUsed_July = 0
+                                record.Value5 = 0
                             ElseIf Me.C1FlexGrid6(5, 1).ToString.Length > 0 Then
-                                record.SickUsed_July = ConvertHoursToMinutes(Me.C1FlexGrid6(5, 1).ToString)
+                                record.Value5 = ConvertHoursToMinutes(Me.C1FlexGrid6(5, 1).ToString)
                             Else
-                                record.SickUsed_July = 0
+                                record.Value5 = 0
                             End If
                         End If
                         If ComboBox18.SelectedIndex = 1 Then
                             If IsNothing(Me.C1FlexGrid6(6, 1)) = True Then
-                                record.SickUsed_Dec = 0
+                                record.Value6 = 0
                             ElseIf Me.C1FlexGrid6(6, 1).ToString.Length > 0 Then
-                                record.SickUsed_Dec = ConvertHoursToMinutes(Me.C1FlexGrid6(6, 1).ToString)
+                                record.Value6 = ConvertHoursToMinutes(Me.C1FlexGrid6(6, 1).ToString)
                             Else
-                                record.SickUsed_Dec = 0
+                                record.Value6 = 0
                             End If
                         End If
                     End If
-                    record.DateSaved = Now
+                    record.ChangedDate = Now
 
                     ' Submitting inside the loop saves each row on its own. An error on the second
                     ' row leaves the first one already written.

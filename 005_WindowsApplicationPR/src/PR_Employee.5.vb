@@ -29,11 +29,11 @@ Partial Friend Class PR_Employee
     Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
-    Private Sub C1Button1_Click(sender As Object, e As EventArgs)
+    Private Sub C1Button1_Click(sender As Object, e As EventArgs) Handles C1Button1.Click
         C1FlexGrid4.Rows.Add()
     End Sub
 
-    Private Sub C1Button2_Click(sender As Object, e As EventArgs)
+    Private Sub C1Button2_Click(sender As Object, e As EventArgs) Handles C1Button2.Click
         ' Keeps at least one row in the grid, so the last remaining row is never removed.
         If C1FlexGrid4.Rows.Count > 1 Then
             ' Removes the row that holds the cursor, not the last row.
@@ -43,7 +43,7 @@ Partial Friend Class PR_Employee
     End Sub
 
 
-    Private Sub PR_Employee_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub PR_Employee_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Dim intPageIndex As Integer = C1DockingTab1.SelectedIndex
 
         Select Case e.KeyCode
@@ -68,7 +68,7 @@ Partial Friend Class PR_Employee
     End Sub
 
 
-    Private Sub PR_Employee_Load(sender As Object, e As EventArgs)
+    Private Sub PR_Employee_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         VisualStyle = g_ProgramVisualStyle
 
         ' Key column 0 here, while the lists built later key on column 1.

@@ -69,20 +69,20 @@ Partial Class PR_Employee
     End Sub
 
 
-    Private Sub C1Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C1Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Button4.Click
         C1FlexGrid1.Rows.Add()
     End Sub
 
-    Private Sub C1Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C1Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Button6.Click
         C1FlexGrid2.Rows.Add()
     End Sub
 
-    Private Sub C1Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C1Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Button3.Click
         If C1FlexGrid1.Rows.Count > 1 Then
             C1FlexGrid1.Rows.Remove(C1FlexGrid1.Row)
         End If
     End Sub
-    Private Sub C1Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C1Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Button5.Click
         If C1FlexGrid2.Rows.Count > 1 Then
             C1FlexGrid2.Rows.Remove(C1FlexGrid2.Row)
         End If

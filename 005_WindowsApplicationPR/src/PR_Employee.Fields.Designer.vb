@@ -2,7 +2,32 @@ Partial Class PR_Employee
     ' The form runs its layout code when it is created.
     Public Sub New()
         InitializeComponent()
+        InitializeGridButtons()
     End Sub
+
+    ' The add and remove buttons of the pay type (1, 2), pre-tax (4, 3) and misc. deduction (6, 5)
+    ' grids, whose Click handlers are in PR_Employee.5/6; the layout above lacks them.
+    Friend WithEvents C1Button1 As C1.Win.C1Input.C1Button
+    Friend WithEvents C1Button2 As C1.Win.C1Input.C1Button
+    Friend WithEvents C1Button3 As C1.Win.C1Input.C1Button
+    Friend WithEvents C1Button4 As C1.Win.C1Input.C1Button
+    Friend WithEvents C1Button5 As C1.Win.C1Input.C1Button
+    Friend WithEvents C1Button6 As C1.Win.C1Input.C1Button
+
+    Private Sub InitializeGridButtons()
+        C1Button1 = GridButton("Add", 560, 4)
+        C1Button2 = GridButton("Delete", 628, 4)
+        C1Button4 = GridButton("Add", 358, 152)
+        C1Button3 = GridButton("Delete", 426, 152)
+        C1Button6 = GridButton("Add", 560, 285)
+        C1Button5 = GridButton("Delete", 628, 285)
+    End Sub
+
+    Private Function GridButton(ByVal strText As String, ByVal x As Integer, ByVal y As Integer) As C1.Win.C1Input.C1Button
+        Dim btn As New C1.Win.C1Input.C1Button With {.Text = strText, .Location = New Point(x, y), .Size = New Size(64, 24), .UseVisualStyleBackColor = True}
+        C1DockingTabPage3.Controls.Add(btn)
+        Return btn
+    End Function
 
     ' Controls that InitializeComponent creates; their declarations were missing.
     Friend WithEvents ActCancel As C1.Win.C1Input.C1Button

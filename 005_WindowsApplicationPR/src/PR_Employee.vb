@@ -22,11 +22,11 @@ Partial Class PR_Employee
       Dim empID As Long
       Dim strFlag As String
       Dim acc As PR_EmployeeInfo
+      Dim newEmp As PR_EmployeeInfo = Nothing
 
       bUpdate = False
 
-      ' Both ids are obtained before any insert, so the employee row can reference addid and the
-      ' related tables can be keyed by empID.
+      ' Both ids are asked for before any insert; empID is set again from the saved row below.
       addid = GetNextIdentityNumber("Main_AddressInfo")
       empID = GetNextIdentityNumber("PR_EmployeeInfo")
 
@@ -54,11 +54,11 @@ Partial Class PR_Employee
 
          strFlag = ""
 
-         Dim newEmp As New PR_EmployeeInfo With _
+         newEmp = New PR_EmployeeInfo With _
           {
              .Id = empID,
              .EmpID = TextBox1.Text + "",
-             .IdAddress = addid,
+             .Main_AddressInfo = newAddress,
              .FName = TextBox2.Text + "",
              .MInitial = TextBox3.Text + "",
              .LName = TextBox4.Text + "",
@@ -246,6 +246,9 @@ Partial Class PR_Employee
             ' An exception here is not handled by the Catch above, so the follow-up updates and
             ' Close are skipped.
             db.SubmitChanges()
+            ' The ids are the ones the database gave the rows (the address is linked through its
+            ' entity): GetNextIdentityNumber's query is one of the hidden strings.
+            empID = newEmp.Id
             ' The entered employee number is applied only when it is numeric and not 0.
             If IsNumeric(TextBox1.Text) = True Then
                tmpID = Integer.Parse(TextBox1.Text)

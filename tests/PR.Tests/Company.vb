@@ -1,0 +1,99 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports C1.Win.C1Ribbon
+Imports WindowsApplication_PR
+
+''' <summary>
+''' A throw-away company with the payroll program started on it as its start does (the company
+''' database made from the data model), and helpers that press the main window's ribbon buttons and
+''' answer the modal windows a job opens.
+''' </summary>
+Public Class Company
+    Implements IDisposable
+
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "prj-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly ConnectionString As String = "Data Source=" & Path.Combine(Folder, "CO1", "MyDatabase.sdf")
+    Public ReadOnly Main As MainFormPR
+
+    Public Sub New()
+        Main = Module_Start.CreateMainForm({"CO1", ConnectionString, "0", Folder & Path.DirectorySeparatorChar, "2027-12-31",
+                                            Utility.g_strMainDefaultAmeVersion, "CUST1", "California,New York", "NNNNNNNNNNNNN", "Sample Company", "1"})
+        Module_Start.CreateCompanyDatabase(Main.m_strConnectionString)
+        Module_Start.AddDefaultDescriptions(Main.m_strConnectionString)
+        Main.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        ' Fonts are let go here, on this thread, not by the finalizer while a later test draws.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Directory.Delete(Folder, True)
+    End Sub
+
+    Public Function Context() As MyDatabaseContext
+        Return New MyDatabaseContext(ConnectionString)
+    End Function
+
+    ''' <summary>Clicks the main window's ribbon button of this name, as a click on its view does.</summary>
+    Public Sub Press(ByVal name As String)
+        Dim item = DirectCast(GetType(MainFormPR).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Main), RibbonItem)
+        Assert.True(item.Enabled)
+        GetType(RibbonItem).GetMethod("PerformClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(item, Nothing)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Runs a job while a timer hands each modal window it opens to the answer (a window left open
+    ''' is handed over again on the next tick).
+    ''' </summary>
+    Public Shared Sub Answering(ByVal answer As Action(Of Form), ByVal job As Action)
+        Dim timer As New Timer With {.Interval = 150}
+        Dim failure As Exception = Nothing
+        Dim started = Date.Now
+        AddHandler timer.Tick, Sub()
+                                   Dim windows = Application.OpenForms.Cast(Of Form).Where(Function(w) w.Modal AndAlso w.Visible).ToList
+                                   Try
+                                       If failure IsNot Nothing OrElse (Date.Now - started).TotalSeconds > 60 Then
+                                           If failure Is Nothing Then failure = New TimeoutException(String.Join(", ", windows.Select(AddressOf Describe)))
+                                           windows.ForEach(Sub(w) w.Close())
+                                           Return
+                                       End If
+                                       windows.ForEach(answer)
+                                   Catch ex As Exception
+                                       failure = ex
+                                   End Try
+                               End Sub
+        timer.Start()
+        Try
+            job()
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception("while answering: " & failure.Message, failure)
+    End Sub
+
+    ''' <summary>A window's kind and title, and the text of a message box.</summary>
+    Public Shared Function Describe(ByVal w As Form) As String
+        Dim text = w.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return w.GetType.Name & " " & w.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(w)))
+    End Function
+
+    ''' <summary>Clicks a button once the window's current event is over.</summary>
+    Public Shared Sub Later(ByVal f As Form, ByVal button As Button)
+        f.BeginInvoke(New Action(AddressOf button.PerformClick))
+    End Sub
+
+    ''' <summary>Answers Yes to the program's question window.</summary>
+    Public Shared Function AnswerYes(ByVal f As Form) As Boolean
+        If f.GetType.Name <> "ErrorForm" Then Return False
+        Dim yes = f.Controls.Find("ActOK", True).OfType(Of Button).Single
+        Later(f, yes)
+        Return True
+    End Function
+End Class
