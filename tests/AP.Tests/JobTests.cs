@@ -226,6 +226,53 @@ namespace AP.Tests
         }
 
         [Fact]
+        public void CashBasis_PostsThePaidChecks_AndUnpostsTheTickedOne()
+        {
+            using (var co = Company.WithChart())
+            {
+                using (var db = co.Context())
+                {
+                    AP_Setup setup = db.AP_Setup.Single();
+                    setup.CashTransaction = true;
+                    setup.AccrualTransaction = false;
+                    db.SubmitChanges();
+                }
+                co.Invoice("INV-1", 7510, 250m, -20);
+                co.PayAll();
+
+                co.PostAll();
+
+                using (var db = co.Context())
+                {
+                    GL_Ledger entry = db.GL_Ledger.Single();
+                    Assert.Equal(250m, entry.TotalAmount);
+                    Assert.Equal(db.GL_ChartOfAccounts.Single(a => a.AccountNumber == 1010).Id, db.GL_LedgerDetails.Single(d => d.IdLedger == entry.Id && d.Credit == true).IdAccount);
+                    Assert.True(db.AP_Payments.Single().PostedGL);
+                }
+
+                co.Ribbon("rbUnpostGLEntries");
+                var w = Company.Window<frmAPUnpostGLEntries>();
+                Date(w, "startingDate", DateTime.Today.AddMonths(-2));
+                Date(w, "endingDate", DateTime.Today.AddMonths(1));
+                Company.Answering(f =>
+                {
+                    if (f is frmAPUnpostSelectedGLEntriesCashBasis select)
+                    {
+                        Company.Field<C1.Win.C1FlexGrid.C1FlexGrid>(select, "grdSelectGLEntries")[1, "Select"] = true;
+                        Company.Press(select, "btnUnpost");
+                    }
+                    else Company.Press(f, "OK");
+                }, () => Company.Press(w, "btnOk"));
+
+                using (var db = co.Context())
+                {
+                    Assert.Empty(db.GL_Ledger);
+                    Assert.False(db.AP_Payments.Single().PostedGL);
+                }
+            }
+        }
+
+        [Fact]
         public void CheckMaintenance_DeletesTheTickedCheck_AndOpensItsInvoicesAgain()
         {
             using (var co = Company.WithChart())
