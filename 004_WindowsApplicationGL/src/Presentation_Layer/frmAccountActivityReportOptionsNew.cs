@@ -72,19 +72,20 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initCmbAccountId()
         {
             this.cmbAccountID.DataSource = coas;
-            this.cmbAccountID.Splits[0].DisplayColumns["recordID"].Visible = false;
-            this.cmbAccountID.Splits[0].DisplayColumns["numberOfSubAccounts"].Visible = false;
-            this.cmbAccountID.Splits[0].DisplayColumns["accountSegment"].Visible = false;
-            this.cmbAccountID.Splits[0].DisplayColumns["accountLevel"].Visible = false;
-            this.cmbAccountID.Splits[0].DisplayColumns["elementType"].Visible = false;
+            this.cmbAccountID.Splits[0].DisplayColumns["id"].Visible = false;
+            this.cmbAccountID.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            this.cmbAccountID.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            this.cmbAccountID.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            this.cmbAccountID.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            this.cmbAccountID.Splits[0].DisplayColumns["accountType"].Visible = false;
             this.cmbAccountID.Splits[0].DisplayColumns["accountName"].AutoSize();
-            this.cmbAccountID.Splits[0].DisplayColumns["accountDescription"].AutoSize();
+            this.cmbAccountID.Splits[0].DisplayColumns["accountName"].AutoSize();
             this.cmbAccountID.ValueMember = "accountNumber";
             this.cmbAccountID.DisplayMember = "accountName";
             this.cmbAccountID.ColumnHeaders = false;
             this.cmbAccountID.ExtendRightColumn = true;
             int dropDownWidthCol1 = this.getDropDownWidthCol1(cmbAccountID, "accountName");
-            int dropDownWidthCol2 = this.getDropDownWidthCol2(cmbAccountID, "accountDescription");
+            int dropDownWidthCol2 = this.getDropDownWidthCol2(cmbAccountID, "accountName");
             this.cmbAccountID.Splits[0].DisplayColumns[0].Width = dropDownWidthCol1;
             this.cmbAccountID.Splits[0].DisplayColumns[1].Width = dropDownWidthCol2;
             this.cmbAccountID.DropDownWidth = dropDownWidthCol1 + dropDownWidthCol2;

@@ -50,11 +50,11 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Column names must match the ChartOfAccountsTable property names exactly, and
             // DataSource must be set first so the display columns exist.
-            cmbCashAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbCashAccount.Splits[0].DisplayColumns["accountSubTypeID"].Visible = false;
-            cmbCashAccount.Splits[0].DisplayColumns["contra"].Visible = false;
-            cmbCashAccount.Splits[0].DisplayColumns["normalBalance"].Visible = false;
-            cmbCashAccount.Splits[0].DisplayColumns["bankAccount"].Visible = false;
+            cmbCashAccount.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAccount.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAccount.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAccount.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbCashAccount.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbCashAccount.Splits[0].DisplayColumns["accountNumber"].AutoSize();
             cmbCashAccount.ValueMember = "id";

@@ -25,13 +25,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             // displays accountNumber.
             coasAcctName = coas.OrderBy(coa => coa.accountName).ToList();
             cmbDescription.DataSource = coasAcctName;
-            cmbDescription.Splits[0].DisplayColumns["accountName"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["subAccount"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["description"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["accountCategory"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["accountBalance"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
+            cmbDescription.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
             cmbDescription.ValueMember = "accountName";
             cmbDescription.DisplayMember = "accountNumber";
             cmbDescription.ColumnHeaders = false;
@@ -51,16 +51,18 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The N/A department is dropped before binding, so it can never be picked.
             depts = deptSpecialCase(depts);
             cmbDept.DataSource = depts;
-            cmbDept.Splits[0].DisplayColumns["deptCode"].Visible = false;
-            cmbDept.Splits[0].DisplayColumns["description"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
-            cmbDept.ValueMember = "deptCode";
-            cmbDept.DisplayMember = "description";
+            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
+            cmbDept.ValueMember = "departmentID";
+            cmbDept.DisplayMember = "departmentName";
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
-            int w0 = getDropDownWidthCol1(cmbDept, "deptCode");
-            int w1 = getDropDownWidthCol2(cmbDept, "description");
-            cmbDept.Splits[0].DisplayColumns["deptCode"].Width = w0;
-            cmbDept.Splits[0].DisplayColumns["description"].Width = w1;
+            int w0 = getDropDownWidthCol1(cmbDept, "departmentID");
+            int w1 = getDropDownWidthCol2(cmbDept, "departmentName");
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Width = w0;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = w1;
             cmbDept.DropDownWidth = w0 + w1;
         }
 
@@ -78,24 +80,27 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             cmbVendorCode.DataSource = vendors;
             cmbVendorCode.BackColor = Color.White;
-            cmbVendorCode.Splits[0].DisplayColumns["phones"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["northAmericanTerritory"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["territory"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["company"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["altName"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["contactName"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["description"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["vendorAcctNo"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["routingCode"].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns["category"].Visible = false;
-            cmbVendorCode.ValueMember = "description";
-            cmbVendorCode.DisplayMember = "vendorCode";
+            cmbVendorCode.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbVendorCode.ValueMember = "vendorName";
+            cmbVendorCode.DisplayMember = "vendorID";
             cmbVendorCode.ColumnHeaders = false;
             cmbVendorCode.ExtendRightColumn = true;
-            int w0 = getDropDownWidthCol1(cmbVendorCode, "vendorCode");
-            int w1 = getDropDownWidthCol2(cmbVendorCode, "description");
-            cmbVendorCode.Splits[0].DisplayColumns["vendorCode"].Width = w0;
-            cmbVendorCode.Splits[0].DisplayColumns["description"].Width = w1;
+            int w0 = getDropDownWidthCol1(cmbVendorCode, "vendorID");
+            int w1 = getDropDownWidthCol2(cmbVendorCode, "vendorName");
+            cmbVendorCode.Splits[0].DisplayColumns["vendorID"].Width = w0;
+            cmbVendorCode.Splits[0].DisplayColumns["vendorName"].Width = w1;
             cmbVendorCode.DropDownWidth = w0 + w1;
         }
 
@@ -112,24 +117,26 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             cmbVendorName.DataSource = vendors;
             cmbVendorName.BackColor = Color.White;
-            cmbVendorName.Splits[0].DisplayColumns["aaEntryDate"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["phones"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["northAmericanTerritory"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["territory"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["company"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["altName"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["contactName"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["vendorAcctNo"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["www"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["routingCode"].Visible = false;
-            cmbVendorName.Splits[0].DisplayColumns["category"].Visible = false;
-            cmbVendorName.ValueMember = "description";
-            cmbVendorName.DisplayMember = "vendorCode";
+            cmbVendorName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorName.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbVendorName.ValueMember = "vendorName";
+            cmbVendorName.DisplayMember = "vendorID";
             cmbVendorName.ColumnHeaders = false;
             cmbVendorName.ExtendRightColumn = true;
             // The width is measured on cmbVendorCode's items and font, not on cmbVendorName's.
-            int w1 = getDropDownWidthCol2(cmbVendorCode, "description");
-            cmbVendorName.Splits[0].DisplayColumns["description"].Width = w1;
+            int w1 = getDropDownWidthCol2(cmbVendorCode, "vendorName");
+            cmbVendorName.Splits[0].DisplayColumns["vendorName"].Width = w1;
             cmbVendorName.DropDownWidth = w1;
         }
 

@@ -430,7 +430,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The combos must already be bound by setCombos before they are attached as cell
             // editors, which is why this call comes second in both entry paths.
             this.grdDebit.Cols["accountNumber"].Editor = cmbAccounts;
-            this.grdDebit.Cols["accountDescription"].Editor = cmbDescription;
+            this.grdDebit.Cols["accountName"].Editor = cmbDescription;
             this.grdDebit.Cols["departmentId"].Editor = cmbDept;
         }
 
@@ -442,24 +442,32 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Every column of the account list is hidden by name. A new property on
             // MainCheckingAccountsTable would appear in the dropdown unless it is hidden here too.
             // A name missing from the list makes the indexer fail.
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankName"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountName"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountBalance"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["idResource"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["description"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["routingNumber"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankAddress"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankCity"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankState"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankZip"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankPhone"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountingLink"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkFormatAP"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkFormatPR"].Visible = false;
             this.cmbCheckingAccount.Splits[0].DisplayColumns["lastCheckNumber"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["idEmployee"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["moduleId"].Visible = false;
-            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountOwnerIdAddressInfo"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["compInfo1"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["compInfo2"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["compInfo3"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["compInfo4"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["compInfo5"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo1"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo2"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo3"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo4"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo5"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["routingNumber"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["id"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["oldAccountID"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountBalance"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkMICR"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["checkPrintDollarSign"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["createDate"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["changedDate"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["glSignatureId"].Visible = false;
+            this.cmbCheckingAccount.Splits[0].DisplayColumns["glSpecialCheck"].Visible = false;
             this.cmbCheckingAccount.ValueMember = "id";
             this.cmbCheckingAccount.ColumnHeaders = false;
             this.cmbCheckingAccount.ExtendRightColumn = true;
@@ -478,10 +486,11 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             this.cmbAccounts.DataSource = coas;
             this.cmbAccounts.Splits[0].DisplayColumns["id"].Visible = false;
+            this.cmbAccounts.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            this.cmbAccounts.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            this.cmbAccounts.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            this.cmbAccounts.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
             this.cmbAccounts.Splits[0].DisplayColumns["accountType"].Visible = false;
-            this.cmbAccounts.Splits[0].DisplayColumns["idMainDistribution"].Visible = false;
-            this.cmbAccounts.Splits[0].DisplayColumns["idMainCurrency"].Visible = false;
-            this.cmbAccounts.Splits[0].DisplayColumns["allocationPercent"].Visible = false;
             this.cmbAccounts.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
             this.cmbAccounts.ValueMember = "id";
             this.cmbAccounts.DisplayMember = "accountNumber";

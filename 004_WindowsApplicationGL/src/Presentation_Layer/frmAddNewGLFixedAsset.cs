@@ -255,11 +255,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDepreciationContraAccount.DataSource = coas;
 
             // Hide the columns that we don't want to display:
-            cmbDepreciationContraAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbDepreciationContraAccount.Splits[0].DisplayColumns["accountPart1"].Visible = false;
+            cmbDepreciationContraAccount.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbDepreciationContraAccount.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbDepreciationContraAccount.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbDepreciationContraAccount.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
             cmbDepreciationContraAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
-            cmbDepreciationContraAccount.Splits[0].DisplayColumns["accountStatus"].Visible = false;
-            cmbDepreciationContraAccount.Splits[0].DisplayColumns["seqPerAcctType"].Visible = false;
 
             // Align the accountNumber column:
             cmbDepreciationContraAccount.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
@@ -290,11 +290,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDepreciationExpenseAccount.DataSource = coas;
 
             // Hide the columns that we don't want to display:
-            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["accountPart1"].Visible = false;
+            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
             cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
-            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["accountStatus"].Visible = false;
-            cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["seqPerAcctType"].Visible = false;
 
             // Align the accountNumber column:
             cmbDepreciationExpenseAccount.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Justify;

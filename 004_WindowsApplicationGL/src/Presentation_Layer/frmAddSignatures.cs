@@ -31,7 +31,6 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbSignature.BackColor = Color.White;
             // These column names must match MainSignatureTable properties, or the Splits lookups
             // fail.
-            cmbSignature.Splits[0].DisplayColumns["Date"].Visible = false;
             cmbSignature.Splits[0].DisplayColumns["signatureImage"].Visible = false;
             cmbSignature.ValueMember = "id";
             cmbSignature.DisplayMember = "description";

@@ -63,23 +63,24 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbCashAccountNumber.DataSource = coas;
             // Column names are matched exactly, so both spellings of the adjusting-entry column
             // are hidden.
-            cmbCashAccountNumber.Splits[0].DisplayColumns["adjustingEntryType"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["AdjustingEntryType"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["ID"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["Type"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["isEditable"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
-            cmbCashAccountNumber.Splits[0].DisplayColumns["description"].AutoSize();
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbCashAccountNumber.ValueMember = "accountNumber";
-            cmbCashAccountNumber.DisplayMember = "description";
+            cmbCashAccountNumber.DisplayMember = "accountName";
             cmbCashAccountNumber.ColumnHeaders = false;
             cmbCashAccountNumber.ExtendRightColumn = true;
             // Each column is sized to its widest item text in the combo's font, and never less
             // than 20 pixels.
             int dropDownWidthCol1 = getDropDownWidthCol1(cmbCashAccountNumber, "accountNumber");
-            int dropDownWidthCol2 = getDropDownWidthCol2(cmbCashAccountNumber, "description");
+            int dropDownWidthCol2 = getDropDownWidthCol2(cmbCashAccountNumber, "accountName");
             cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = dropDownWidthCol1;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["description"].Width = dropDownWidthCol2;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountName"].Width = dropDownWidthCol2;
             // The drop-down is made exactly as wide as the two measured columns together.
             cmbCashAccountNumber.DropDownWidth = dropDownWidthCol1 + dropDownWidthCol2;
         }

@@ -51,15 +51,16 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // list's properties. The column names below must match ChartOfAccountsTable
                 // members.
                 this.cmbCashAccountNumber.DataSource = this.chartOfAccounts;
-                this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumberText"].Visible = false;
-                this.cmbCashAccountNumber.Splits[0].DisplayColumns["groupHeaderAccount"].Visible = false;
-                this.cmbCashAccountNumber.Splits[0].DisplayColumns["description"].Visible = false;
+                this.cmbCashAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+                this.cmbCashAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+                this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+                this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+                this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
                 this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
-                this.cmbCashAccountNumber.Splits[0].DisplayColumns["transactionType"].Visible = false;
                 this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
-                this.cmbCashAccountNumber.Splits[0].DisplayColumns["description"].AutoSize();
-                this.cmbCashAccountNumber.ValueMember = "accountNumberText";
-                this.cmbCashAccountNumber.DisplayMember = "description";
+                this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
+                this.cmbCashAccountNumber.ValueMember = "accountNumber";
+                this.cmbCashAccountNumber.DisplayMember = "accountName";
                 this.cmbCashAccountNumber.ColumnHeaders = false;
                 this.cmbCashAccountNumber.ExtendRightColumn = true;
                 // Sizes the drop-down to fit the widest "number: description" entry, so
@@ -78,8 +79,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             for (int i = 0; i < cmb.ListCount; i++)
             {
-                string AccountNumber = cmb.GetItemText(i, "accountNumberText");
-                string AccountDesc = cmb.GetItemText(i, "description");
+                string AccountNumber = cmb.GetItemText(i, "accountNumber");
+                string AccountDesc = cmb.GetItemText(i, "accountName");
                 w = TextRenderer.MeasureText(AccountNumber + ": " + AccountDesc, cmb.Font).Width;
                 if (w > width)
                 {

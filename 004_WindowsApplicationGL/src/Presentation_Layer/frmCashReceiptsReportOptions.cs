@@ -132,29 +132,30 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // These column names must match properties of ChartOfAccountsTable, or the indexer
             // lookup fails when the form is built.
-            cmbCashAcctNumber.Splits[0].DisplayColumns["Id"].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns["Company_no"].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns["Account_no"].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns["BeginingBalance"].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns["BeginingBalanceY"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
 
-            cmbCashAcctNumber.Splits[0].DisplayColumns["DisplayAccountNumber"].AutoSize();
-            cmbCashAcctNumber.Splits[0].DisplayColumns["Account_description"].AutoSize();
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
 
             // The value member holds the hidden account number, but validation and the options
             // read the displayed Text instead.
-            cmbCashAcctNumber.ValueMember   = "Account_no";
-            cmbCashAcctNumber.DisplayMember = "DisplayAccountNumber";
+            cmbCashAcctNumber.ValueMember   = "accountNumber";
+            cmbCashAcctNumber.DisplayMember = "accountNumber";
             cmbCashAcctNumber.ColumnHeaders = false;
             cmbCashAcctNumber.ExtendRightColumn = true;
 
             // The columns are sized after the data source is bound, so ListCount and GetItemText
             // see the loaded rows. The drop-down width is the sum of the two column widths.
-            int Col1Width = getDropDownWidthCol1(cmbCashAcctNumber, "DisplayAccountNumber");
-            int Col2Width = getDropDownWidthCol2(cmbCashAcctNumber, "Account_description");
+            int Col1Width = getDropDownWidthCol1(cmbCashAcctNumber, "accountNumber");
+            int Col2Width = getDropDownWidthCol2(cmbCashAcctNumber, "accountName");
 
-            cmbCashAcctNumber.Splits[0].DisplayColumns["DisplayAccountNumber"].Width = Col1Width;
-            cmbCashAcctNumber.Splits[0].DisplayColumns["Account_description"].Width = Col2Width;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountNumber"].Width = Col1Width;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountName"].Width = Col2Width;
             cmbCashAcctNumber.DropDownWidth = Col1Width + Col2Width;
         }
 
@@ -170,25 +171,26 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbBeginCashAcct.DataSource = coas;
 
-            cmbBeginCashAcct.Splits[0].DisplayColumns["Id"].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns["Company_no"].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns["Account_no"].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns["BeginingBalance"].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns["BeginingBalanceY"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountType"].Visible = false;
 
-            cmbBeginCashAcct.Splits[0].DisplayColumns["DisplayAccountNumber"].AutoSize();
-            cmbBeginCashAcct.Splits[0].DisplayColumns["Account_description"].AutoSize();
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountNumber"].AutoSize();
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountName"].AutoSize();
 
-            cmbBeginCashAcct.ValueMember = "Account_no";
-            cmbBeginCashAcct.DisplayMember = "DisplayAccountNumber";
+            cmbBeginCashAcct.ValueMember = "accountNumber";
+            cmbBeginCashAcct.DisplayMember = "accountNumber";
             cmbBeginCashAcct.ColumnHeaders = false;
             cmbBeginCashAcct.ExtendRightColumn = true;
 
-            int Col1Width = getDropDownWidthCol1(cmbBeginCashAcct, "DisplayAccountNumber");
-            int Col2Width = getDropDownWidthCol2(cmbBeginCashAcct, "Account_description");
+            int Col1Width = getDropDownWidthCol1(cmbBeginCashAcct, "accountNumber");
+            int Col2Width = getDropDownWidthCol2(cmbBeginCashAcct, "accountName");
 
-            cmbBeginCashAcct.Splits[0].DisplayColumns["DisplayAccountNumber"].Width = Col1Width;
-            cmbBeginCashAcct.Splits[0].DisplayColumns["Account_description"].Width = Col2Width;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountNumber"].Width = Col1Width;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountName"].Width = Col2Width;
             cmbBeginCashAcct.DropDownWidth = Col1Width + Col2Width;
         }
 
@@ -205,25 +207,26 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbEndCashAcct.DataSource = coas;
 
-            cmbEndCashAcct.Splits[0].DisplayColumns["Id"].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns["Company_no"].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns["Account_no"].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns["BeginingBalance"].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns["BeginingBalanceY"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountType"].Visible = false;
 
-            cmbEndCashAcct.Splits[0].DisplayColumns["DisplayAccountNumber"].AutoSize();
-            cmbEndCashAcct.Splits[0].DisplayColumns["Account_description"].AutoSize();
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountNumber"].AutoSize();
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountName"].AutoSize();
 
-            cmbEndCashAcct.ValueMember = "Account_no";
-            cmbEndCashAcct.DisplayMember = "DisplayAccountNumber";
+            cmbEndCashAcct.ValueMember = "accountNumber";
+            cmbEndCashAcct.DisplayMember = "accountNumber";
             cmbEndCashAcct.ColumnHeaders = false;
             cmbEndCashAcct.ExtendRightColumn = true;
 
-            int Col1Width = getDropDownWidthCol1(cmbEndCashAcct, "DisplayAccountNumber");
-            int Col2Width = getDropDownWidthCol2(cmbEndCashAcct, "Account_description");
+            int Col1Width = getDropDownWidthCol1(cmbEndCashAcct, "accountNumber");
+            int Col2Width = getDropDownWidthCol2(cmbEndCashAcct, "accountName");
 
-            cmbEndCashAcct.Splits[0].DisplayColumns["DisplayAccountNumber"].Width = Col1Width;
-            cmbEndCashAcct.Splits[0].DisplayColumns["Account_description"].Width = Col2Width;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountNumber"].Width = Col1Width;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountName"].Width = Col2Width;
             cmbEndCashAcct.DropDownWidth = Col1Width + Col2Width;
         }
 

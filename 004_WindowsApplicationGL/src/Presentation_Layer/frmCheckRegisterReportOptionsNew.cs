@@ -212,14 +212,15 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbCashAcctNumber.DataSource = coas;
             // These are columns of ChartOfAccountsTable that are not shown, leaving only the
             // account number and description visible.
-            cmbCashAcctNumber.Splits[0].DisplayColumns[("id")].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns[("account2")].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns[("typeOfAccount")].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns[("departmentComboValue")].Visible = false;
-            cmbCashAcctNumber.Splits[0].DisplayColumns[("isAccountBold")].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAcctNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
 
             cmbCashAcctNumber.Splits[0].DisplayColumns[("accountNumber")].AutoSize();
-            cmbCashAcctNumber.Splits[0].DisplayColumns[("accountDescription")].AutoSize();
+            cmbCashAcctNumber.Splits[0].DisplayColumns[("accountName")].AutoSize();
 
             cmbCashAcctNumber.ValueMember = "id";
             cmbCashAcctNumber.DisplayMember = "accountNumber";
@@ -227,10 +228,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbCashAcctNumber.ExtendRightColumn = true;
 
             int tempAcctNumSize = getDropDownWidthCol1(cmbCashAcctNumber, "accountNumber");
-            int tempAccountDesSize = getDropDownWidthCol2(cmbCashAcctNumber, "accountDescription");
+            int tempAccountDesSize = getDropDownWidthCol2(cmbCashAcctNumber, "accountName");
 
             cmbCashAcctNumber.Splits[0].DisplayColumns[("accountNumber")].Width = tempAcctNumSize;
-            cmbCashAcctNumber.Splits[0].DisplayColumns[("accountDescription")].Width = tempAccountDesSize;
+            cmbCashAcctNumber.Splits[0].DisplayColumns[("accountName")].Width = tempAccountDesSize;
 
             cmbCashAcctNumber.DropDownWidth = tempAcctNumSize + tempAccountDesSize;
         }
@@ -240,14 +241,15 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
 
             cmbBeginCashAcct.DataSource = coas;
-            cmbBeginCashAcct.Splits[0].DisplayColumns[("id")].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns[("account2")].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns[("typeOfAccount")].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns[("departmentComboValue")].Visible = false;
-            cmbBeginCashAcct.Splits[0].DisplayColumns[("isAccountBold")].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbBeginCashAcct.Splits[0].DisplayColumns["accountType"].Visible = false;
 
             cmbBeginCashAcct.Splits[0].DisplayColumns[("accountNumber")].AutoSize();
-            cmbBeginCashAcct.Splits[0].DisplayColumns[("accountDescription")].AutoSize();
+            cmbBeginCashAcct.Splits[0].DisplayColumns[("accountName")].AutoSize();
 
             cmbBeginCashAcct.ValueMember = "id";
             cmbBeginCashAcct.DisplayMember = "accountNumber";
@@ -255,10 +257,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbBeginCashAcct.ExtendRightColumn = true;
 
             int tempAcctNumSize = getDropDownWidthCol1(cmbBeginCashAcct, "accountNumber");
-            int tempAccountDesSize = getDropDownWidthCol2(cmbBeginCashAcct, "accountDescription");
+            int tempAccountDesSize = getDropDownWidthCol2(cmbBeginCashAcct, "accountName");
 
             cmbBeginCashAcct.Splits[0].DisplayColumns[("accountNumber")].Width = tempAcctNumSize;
-            cmbBeginCashAcct.Splits[0].DisplayColumns[("accountDescription")].Width = tempAccountDesSize;
+            cmbBeginCashAcct.Splits[0].DisplayColumns[("accountName")].Width = tempAccountDesSize;
 
             cmbBeginCashAcct.DropDownWidth = tempAcctNumSize + tempAccountDesSize;
         }
@@ -269,14 +271,15 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 
             cmbEndCashAcct.DataSource = coas;
-            cmbEndCashAcct.Splits[0].DisplayColumns[("id")].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns[("account2")].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns[("typeOfAccount")].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns[("departmentComboValue")].Visible = false;
-            cmbEndCashAcct.Splits[0].DisplayColumns[("isAccountBold")].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbEndCashAcct.Splits[0].DisplayColumns["accountType"].Visible = false;
 
             cmbEndCashAcct.Splits[0].DisplayColumns[("accountNumber")].AutoSize();
-            cmbEndCashAcct.Splits[0].DisplayColumns[("accountDescription")].AutoSize();
+            cmbEndCashAcct.Splits[0].DisplayColumns[("accountName")].AutoSize();
 
             cmbEndCashAcct.ValueMember = "id";
             cmbEndCashAcct.DisplayMember = "accountNumber";
@@ -284,10 +287,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbEndCashAcct.ExtendRightColumn = true;
 
             int tempAcctNumSize = getDropDownWidthCol1(cmbEndCashAcct, "accountNumber");
-            int tempAccountDesSize = getDropDownWidthCol2(cmbEndCashAcct, "accountDescription");
+            int tempAccountDesSize = getDropDownWidthCol2(cmbEndCashAcct, "accountName");
 
             cmbEndCashAcct.Splits[0].DisplayColumns[("accountNumber")].Width = tempAcctNumSize;
-            cmbEndCashAcct.Splits[0].DisplayColumns[("accountDescription")].Width = tempAccountDesSize;
+            cmbEndCashAcct.Splits[0].DisplayColumns[("accountName")].Width = tempAccountDesSize;
 
             cmbEndCashAcct.DropDownWidth = tempAcctNumSize + tempAccountDesSize;
         }

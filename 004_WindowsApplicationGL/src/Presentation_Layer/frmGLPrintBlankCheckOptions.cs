@@ -77,37 +77,32 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Every column except bankName is hidden, so the drop-down shows only the bank name.
             // Any new column on MainCheckingAccountsTable will be shown unless it is hidden here
             // too.
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkFormatAP"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkFormatPR"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["lastCheckNumber"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["compInfo1"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["compInfo2"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["compInfo3"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["compInfo4"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["compInfo5"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo1"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo2"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo3"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo4"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["bankInfo5"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["routingNumber"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["accountNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["checkingActID"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["accountingAcctId1"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["nextCheckNumber"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["checkFormatAP"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["locationType"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["checkFormat"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["balanceSheetAcctType"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["outOfBalFlag"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["deptToBalance"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["baseBankFlag"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["bglID"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["centralCD"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["ovrwTaxInit"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["pcardFlag"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["pmNextCheckNo"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["pmGenerateChecks"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["voucherFormatAP"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["oldAccountID"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["accountBalance"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkMICR"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["checkPrintDollarSign"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["changedDate"].Visible = false;
             cmbCheckingAccount.Splits[0].DisplayColumns["glSignatureId"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["glSignatureId2"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["glSignatureId3"].Visible = false;
-            cmbCheckingAccount.Splits[0].DisplayColumns["unitAcctId"].Visible = false;
+            cmbCheckingAccount.Splits[0].DisplayColumns["glSpecialCheck"].Visible = false;
             // All lookups in this form compare cmbCheckingAccount.Text to bankName, so the value
             // member must stay bankName.
             cmbCheckingAccount.ValueMember = "bankName";

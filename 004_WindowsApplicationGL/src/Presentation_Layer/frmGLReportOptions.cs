@@ -157,13 +157,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbStartAtAccountNumber.DataSource = coas;
 
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["ameId"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["idAMETable"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["tablename"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["version"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["indexedId"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["checkField"].AutoSize();
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["identifier"].AutoSize();
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
 
             cmbStartAtAccountNumber.ValueMember = "accountNumber";
             cmbStartAtAccountNumber.DisplayMember = "accountNumber";
@@ -171,10 +172,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbStartAtAccountNumber.ExtendRightColumn = true;
 
             int widthCol1 = getDropDownWidthCol1(cmbStartAtAccountNumber, "accountNumber");
-            int widthCol2 = getDropDownWidthCol2(cmbStartAtAccountNumber, "accountDescription");
+            int widthCol2 = getDropDownWidthCol2(cmbStartAtAccountNumber, "accountName");
 
             cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = widthCol1;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountDescription"].Width = widthCol2;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountName"].Width = widthCol2;
 
             cmbStartAtAccountNumber.DropDownWidth = widthCol1 + widthCol2;
         }
@@ -184,13 +185,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbEndAtAccountNumber.DataSource = coas;
 
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["ameId"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["idAMETable"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["tablename"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["version"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["indexedId"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["checkField"].AutoSize();
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["identifier"].AutoSize();
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
 
             cmbEndAtAccountNumber.ValueMember = "accountNumber";
             cmbEndAtAccountNumber.DisplayMember = "accountNumber";
@@ -198,10 +200,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbEndAtAccountNumber.ExtendRightColumn = true;
 
             int widthCol1 = getDropDownWidthCol1(cmbEndAtAccountNumber, "accountNumber");
-            int widthCol2 = getDropDownWidthCol2(cmbEndAtAccountNumber, "accountDescription");
+            int widthCol2 = getDropDownWidthCol2(cmbEndAtAccountNumber, "accountName");
 
             cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = widthCol1;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountDescription"].Width = widthCol2;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountName"].Width = widthCol2;
 
             cmbEndAtAccountNumber.DropDownWidth = widthCol1 + widthCol2;
         }

@@ -120,7 +120,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             depts.Insert(2, dept);
 
             cmbDept.DataSource = depts;
-            cmbDept.Splits[0].DisplayColumns["name"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
             cmbDept.Splits[0].DisplayColumns["id"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             cmbDept.ValueMember = "id";
             cmbDept.DisplayMember = "departmentID";
@@ -213,20 +215,21 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbStartAtAccountNumber.DataSource = coas;
             cmbStartAtAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountName"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["dateSetUp"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["notes"].Visible = false;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["type"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountDescription"].AutoSize();
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbStartAtAccountNumber.ValueMember = "accountNumber";
-            cmbStartAtAccountNumber.DisplayMember = "accountDescription";
+            cmbStartAtAccountNumber.DisplayMember = "accountName";
             cmbStartAtAccountNumber.ColumnHeaders = false;
             cmbStartAtAccountNumber.ExtendRightColumn = true;
             int width1 = getDropDownWidthCol1(cmbStartAtAccountNumber, "accountNumber");
-            int width2 = getDropDownWidthCol2(cmbStartAtAccountNumber, "accountDescription");
+            int width2 = getDropDownWidthCol2(cmbStartAtAccountNumber, "accountName");
             cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = width1;
-            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountDescription"].Width = width2;
+            cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountName"].Width = width2;
             cmbStartAtAccountNumber.DropDownWidth = width1 + width2;
         }
 
@@ -235,20 +238,21 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbEndAtAccountNumber.DataSource = coas;
             cmbEndAtAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountName"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["dateSetUp"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["notes"].Visible = false;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["type"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountDescription"].AutoSize();
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbEndAtAccountNumber.ValueMember = "accountNumber";
-            cmbEndAtAccountNumber.DisplayMember = "accountDescription";
+            cmbEndAtAccountNumber.DisplayMember = "accountName";
             cmbEndAtAccountNumber.ColumnHeaders = false;
             cmbEndAtAccountNumber.ExtendRightColumn = true;
             int width1 = getDropDownWidthCol1(cmbEndAtAccountNumber, "accountNumber");
-            int width2 = getDropDownWidthCol2(cmbEndAtAccountNumber, "accountDescription");
+            int width2 = getDropDownWidthCol2(cmbEndAtAccountNumber, "accountName");
             cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = width1;
-            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountDescription"].Width = width2;
+            cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountName"].Width = width2;
             cmbEndAtAccountNumber.DropDownWidth = width1 + width2;
         }
         /// <summary>

@@ -341,10 +341,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbAccountNumber.DataSource = coas;
             cmbAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["accountClassGroup"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
             cmbAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["vat"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["taxCode"].Visible = false;
 
             cmbAccountNumber.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             // set the combo combo ValueMember and DisplayMember to specific fields

@@ -105,17 +105,19 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // These columns come from the bound row type and are hidden by name; a renamed
             // property there makes these lookups fail at load time.
-            cmbCashAccountNumber.Splits[0].DisplayColumns["Interest"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["Balance"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["PreviousBalance"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["Budget"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["BudgetType"].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns["Code2"].Style.HorizontalAlignment = AlignHorzEnum.Center;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountName"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Center;
 
             // Value and display both use Code2, so the selected value is the code itself rather
             // than the row.
-            cmbCashAccountNumber.ValueMember = "Code2";
-            cmbCashAccountNumber.DisplayMember = "Code2";
+            cmbCashAccountNumber.ValueMember = "accountNumber";
+            cmbCashAccountNumber.DisplayMember = "accountNumber";
             cmbCashAccountNumber.ColumnHeaders = false;
             cmbCashAccountNumber.ExtendRightColumn = true;
 
@@ -136,20 +138,21 @@ namespace WindowsApplication_GL.Presentation_Layer
             coasCash = coasCash.OrderBy(t => t.accountName).ToList();
             cmbCashAccountName.DataSource = coasCash;
 
-            cmbCashAccountName.Splits[0].DisplayColumns["Interest"].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns["Balance"].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns["PreviousBalance"].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns["Budget"].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns["BudgetType"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountType"].Visible = false;
             // The number column is hidden here, so only the name column is sized and the drop-down
             // width equals that one column.
             cmbCashAccountName.Splits[0].DisplayColumns[GLSQLConstants.ACCOUNT_NUMBER].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns["Code2"].Style.HorizontalAlignment = AlignHorzEnum.Center;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Center;
 
             // The value stays Code2 while the text shown is the name, so picking a name yields the
             // same value as picking the number in the paired combo.
-            cmbCashAccountName.ValueMember = "Code2";
-            cmbCashAccountName.DisplayMember = "Name";
+            cmbCashAccountName.ValueMember = "accountNumber";
+            cmbCashAccountName.DisplayMember = "accountName";
             cmbCashAccountName.ColumnHeaders = false;
             cmbCashAccountName.ExtendRightColumn = true;
 
@@ -174,16 +177,20 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbVendorId.DataSource = vendors;
             cmbVendorId.BackColor = Color.White;
 
-            cmbVendorId.Splits[0].DisplayColumns["Status"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["Name"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["ZipCode"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["City"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["State"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["FederalIDNumber"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["Type"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["Class"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["Priority"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["Terms"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["vendorID"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
             cmbVendorId.ValueMember = "VendorID";
             cmbVendorId.DisplayMember = "VendorID";
@@ -192,9 +199,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Size the drop-down list.
             int width = this.getDropDownWidthCol1(cmbVendorId, "VendorID");
-            int width2 = this.getDropDownWidthCol2(cmbVendorId, "Name");
+            int width2 = this.getDropDownWidthCol2(cmbVendorId, "vendorName");
             cmbVendorId.Splits[0].DisplayColumns["VendorID"].Width = width;
-            cmbVendorId.Splits[0].DisplayColumns["Name"].Width = width2;
+            cmbVendorId.Splits[0].DisplayColumns["vendorName"].Width = width2;
             cmbVendorId.DropDownWidth = width + width2;
         }
 
@@ -214,26 +221,29 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbVendorDescription.DataSource = vendors;
             cmbVendorDescription.BackColor = Color.White;
 
-            cmbVendorDescription.Splits[0].DisplayColumns["Status"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["VendorID"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["ZipCode"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["City"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["State"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["FederalIDNumber"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["Type"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["Class"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["Priority"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["Terms"].Visible = false;
-            cmbVendorDescription.Splits[0].DisplayColumns["Address"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["vendorID"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorDescription.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
-            cmbVendorDescription.ValueMember = "Name";
-            cmbVendorDescription.DisplayMember = "Name";
+            cmbVendorDescription.ValueMember = "vendorName";
+            cmbVendorDescription.DisplayMember = "vendorName";
             cmbVendorDescription.ColumnHeaders = false;
             cmbVendorDescription.ExtendRightColumn = true;
 
             // Size the drop-down list.
-            int width = this.getDropDownWidthCol2(cmbVendorDescription, "Name");
-            cmbVendorDescription.Splits[0].DisplayColumns["Name"].Width = width;
+            int width = this.getDropDownWidthCol2(cmbVendorDescription, "vendorName");
+            cmbVendorDescription.Splits[0].DisplayColumns["vendorName"].Width = width;
             cmbVendorDescription.DropDownWidth = width;
         }
 
@@ -242,15 +252,16 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbAccountNumber.DataSource = coas;
 
-            cmbAccountNumber.Splits[0].DisplayColumns["Interest"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["Balance"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["PreviousBalance"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["Budget"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["BudgetType"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["Code2"].Style.HorizontalAlignment = AlignHorzEnum.Center;
+            cmbAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Center;
 
-            cmbAccountNumber.ValueMember = "Code2";
-            cmbAccountNumber.DisplayMember = "Code2";
+            cmbAccountNumber.ValueMember = "accountNumber";
+            cmbAccountNumber.DisplayMember = "accountNumber";
             cmbAccountNumber.ColumnHeaders = false;
             cmbAccountNumber.ExtendRightColumn = true;
 
@@ -271,16 +282,17 @@ namespace WindowsApplication_GL.Presentation_Layer
             coasAcctName = coas.OrderBy(t => t.accountName).ToList();
             cmbAccountName.DataSource = coasAcctName;
 
-            cmbAccountName.Splits[0].DisplayColumns["Interest"].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns["Balance"].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns["PreviousBalance"].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns["Budget"].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns["BudgetType"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbAccountName.Splits[0].DisplayColumns[GLSQLConstants.ACCOUNT_NUMBER].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns["Code2"].Style.HorizontalAlignment = AlignHorzEnum.Center;
+            cmbAccountName.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.Center;
 
-            cmbAccountName.ValueMember = "Code2";
-            cmbAccountName.DisplayMember = "Name";
+            cmbAccountName.ValueMember = "accountNumber";
+            cmbAccountName.DisplayMember = "accountName";
             cmbAccountName.ColumnHeaders = false;
             cmbAccountName.ExtendRightColumn = true;
 
@@ -298,18 +310,20 @@ namespace WindowsApplication_GL.Presentation_Layer
             depts = deptSpecialCase(depts);
             cmbDept.DataSource = depts;
 
-            cmbDept.Splits[0].DisplayColumns["Status"].Visible = false;
-            cmbDept.Splits[0].DisplayColumns["Name"].Style.HorizontalAlignment = AlignHorzEnum.Center;
-            cmbDept.ValueMember = "Name";
-            cmbDept.DisplayMember = "Name";
+            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Style.HorizontalAlignment = AlignHorzEnum.Center;
+            cmbDept.ValueMember = "departmentID";
+            cmbDept.DisplayMember = "departmentID";
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
 
             // Size the drop-down list.
-            int width = this.getDropDownWidthCol1(cmbDept, "Name");
-            int width2 = this.getDropDownWidthCol2(cmbDept, "Description");
-            cmbDept.Splits[0].DisplayColumns["Name"].Width = width;
-            cmbDept.Splits[0].DisplayColumns["Description"].Width = width2;
+            int width = this.getDropDownWidthCol1(cmbDept, "departmentID");
+            int width2 = this.getDropDownWidthCol2(cmbDept, "departmentName");
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Width = width;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = width2;
             cmbDept.DropDownWidth = width + width2;
         }
         //**********************************//

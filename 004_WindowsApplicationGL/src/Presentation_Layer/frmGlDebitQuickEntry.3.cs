@@ -258,21 +258,22 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbAccountNumber.DataSource = coas;
             cmbAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["Stocked"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["isClose"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["glCategory"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["accountIDHierarchical"].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns["formatAccount"].Style.HorizontalAlignment = AlignHorzEnum.General;
-            cmbAccountNumber.ValueMember = "accountIDHierarchical";
-            cmbAccountNumber.DisplayMember = "formatAccount";
+            cmbAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.General;
+            cmbAccountNumber.ValueMember = "accountNumber";
+            cmbAccountNumber.DisplayMember = "accountNumber";
             cmbAccountNumber.ColumnHeaders = false;
             cmbAccountNumber.ExtendRightColumn = true;
 
             // The drop-down is sized to fit both visible columns exactly.
-            int Col1Size = getDropDownWidthCol1(cmbAccountNumber, "formatAccount");
+            int Col1Size = getDropDownWidthCol1(cmbAccountNumber, "accountNumber");
             int Col2Size = getDropDownWidthCol2(cmbAccountNumber, "accountName");
 
-            cmbAccountNumber.Splits[0].DisplayColumns["formatAccount"].Width = Col1Size;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = Col1Size;
             cmbAccountNumber.Splits[0].DisplayColumns["accountName"].Width = Col2Size;
             cmbAccountNumber.DropDownWidth = Col1Size + Col2Size;
         }

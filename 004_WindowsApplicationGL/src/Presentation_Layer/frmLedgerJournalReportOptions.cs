@@ -99,8 +99,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDept.DataSource = depts;
 
             //display collumns
-            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbDept.Splits[0].DisplayColumns["description"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = AlignHorzEnum.Justify;
             // The combo's value is the numeric id, but users type and see departmentID. The checks
             // elsewhere compare against the combo's Text.
             cmbDept.ValueMember = "id"; //id is internal purposes
@@ -112,11 +113,11 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             //getting width of each column
             int cmbDeptWidthCol1 = getDropDownWidthCol1(cmbDept, "departmentID");
-            int cmbDeptWidthCol2 = getDropDownWidthCol2(cmbDept, "description");
+            int cmbDeptWidthCol2 = getDropDownWidthCol2(cmbDept, "departmentName");
 
             //setting width of each column
             cmbDept.Splits[0].DisplayColumns["departmentID"].Width = cmbDeptWidthCol1;
-            cmbDept.Splits[0].DisplayColumns["description"].Width = cmbDeptWidthCol2;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = cmbDeptWidthCol2;
 
             // The drop-down is as wide as both columns together. The second column already
             // includes the vertical scrollbar width.
@@ -189,7 +190,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbJournal.DataSource = journals;
 
             //display collumns
-            cmbJournal.Splits[0].DisplayColumns["journalID"].Visible = false;
+            cmbJournal.Splits[0].DisplayColumns["id"].Visible = false;
             cmbJournal.ValueMember = "journalID"; //id is internal purposes
             cmbJournal.DisplayMember = "journalName";
 
@@ -199,11 +200,11 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             //getting width of each column
             int cmbJournalWidthCol1 = getDropDownWidthCol1(cmbJournal, "journalName");
-            int cmbJournalWidthCol2 = getDropDownWidthCol2(cmbJournal, "description");
+            int cmbJournalWidthCol2 = getDropDownWidthCol2(cmbJournal, "journalName");
 
             //setting width of each column
             cmbJournal.Splits[0].DisplayColumns["journalName"].Width = cmbJournalWidthCol1;
-            cmbJournal.Splits[0].DisplayColumns["description"].Width = cmbJournalWidthCol2;
+            cmbJournal.Splits[0].DisplayColumns["journalName"].Width = cmbJournalWidthCol2;
 
             cmbJournal.DropDownWidth = cmbJournalWidthCol1 + cmbJournalWidthCol2;
         }

@@ -98,18 +98,20 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             cmbDept.DataSource = depts;
             // The "Id" column is hidden so the drop-down shows only the code and the name.
-            cmbDept.Splits[0].DisplayColumns["Id"].Visible = false;
-            cmbDept.Splits[0].DisplayColumns["Department Name"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
+            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             
-            cmbDept.ValueMember   = "Department ID";
-            cmbDept.DisplayMember = "Department Name";
+            cmbDept.ValueMember   = "departmentID";
+            cmbDept.DisplayMember = "departmentName";
             cmbDept.ColumnHeaders = false;
 
             cmbDept.ExtendRightColumn = true;
-            int col1Width  = getDropDownWidthCol1(cmbDept, "Department ID");
-            int col2Width  = getDropDownWidthCol2(cmbDept, "Department Name");
-            cmbDept.Splits[0].DisplayColumns["Department ID"].Width   = col1Width;
-            cmbDept.Splits[0].DisplayColumns["Department Name"].Width = col2Width;
+            int col1Width  = getDropDownWidthCol1(cmbDept, "departmentID");
+            int col2Width  = getDropDownWidthCol2(cmbDept, "departmentName");
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Width   = col1Width;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = col2Width;
             // The drop-down is exactly as wide as the two measured columns, for example 40 + 200 =
             // 240 pixels.
             cmbDept.DropDownWidth  = col1Width + col2Width;
@@ -169,16 +171,16 @@ namespace WindowsApplication_GL.Presentation_Layer
             journals = glc.populateJournal();
 
             cmbJournal.DataSource = journals;
-            cmbJournal.Splits[0].DisplayColumns["Id"].Visible = false;
-            cmbJournal.ValueMember   = "Journal ID";
-            cmbJournal.DisplayMember = "Journal Name";
+            cmbJournal.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbJournal.ValueMember   = "journalID";
+            cmbJournal.DisplayMember = "journalName";
             cmbJournal.ColumnHeaders = false;
 
             cmbJournal.ExtendRightColumn   = true;
-            int col1Width  = getDropDownWidthCol1(cmbJournal, "Journal ID");
-            int col2Width  = getDropDownWidthCol2(cmbJournal, "Journal Name");
-            cmbJournal.Splits[0].DisplayColumns["Journal ID"].Width   = col1Width;
-            cmbJournal.Splits[0].DisplayColumns["Journal Name"].Width = col2Width;
+            int col1Width  = getDropDownWidthCol1(cmbJournal, "journalID");
+            int col2Width  = getDropDownWidthCol2(cmbJournal, "journalName");
+            cmbJournal.Splits[0].DisplayColumns["journalID"].Width   = col1Width;
+            cmbJournal.Splits[0].DisplayColumns["journalName"].Width = col2Width;
             cmbJournal.DropDownWidth       = col1Width + col2Width;
         }
 

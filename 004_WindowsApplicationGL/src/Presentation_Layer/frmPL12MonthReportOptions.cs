@@ -99,9 +99,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.cmbDept.ColumnHeaders = false;
             this.cmbDept.ExtendRightColumn = true;
             int dropDownWidthCol1 = getDropDownWidthCol1(cmbDept, "departmentID");
-            int dropDownWidthCol2 = getDropDownWidthCol2(cmbDept, "description");
+            int dropDownWidthCol2 = getDropDownWidthCol2(cmbDept, "departmentName");
             this.cmbDept.Splits[0].DisplayColumns["departmentID"].Width = dropDownWidthCol1;
-            this.cmbDept.Splits[0].DisplayColumns["description"].Width = dropDownWidthCol2;
+            this.cmbDept.Splits[0].DisplayColumns["departmentName"].Width = dropDownWidthCol2;
             // The drop-down width is the sum of both measured columns. The second width already
             // includes room for the vertical scroll bar.
             this.cmbDept.DropDownWidth = dropDownWidthCol1 + dropDownWidthCol2;

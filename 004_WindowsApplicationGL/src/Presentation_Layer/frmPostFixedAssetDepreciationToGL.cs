@@ -113,7 +113,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             for (int i = 1; i < grdPost.Rows.Count; i++)
             {
-                decimal mDepreciationVal = decimal.Parse(grdPost.GetData(i, grdPost.Cols["fldvalMdepre"].Index).ToString());
+                decimal mDepreciationVal = decimal.Parse(grdPost.GetData(i, grdPost.Cols["MonthlyDepr"].Index).ToString());
                 // Select All skips rows whose monthly depreciation is zero, so those rows cannot
                 // be posted through this button.
                 if (mDepreciationVal != 0)
@@ -600,9 +600,9 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             if (grdPost.Col == grdPost.Cols["Post"].Index)
             {
-                if (grdPost.GetCellCheck(grdPost.Row, grdPost.Cols["btnVSkip"].Index) == C1.Win.C1FlexGrid.CheckEnum.Checked)
+                if (grdPost.GetCellCheck(grdPost.Row, grdPost.Cols["Post"].Index) == C1.Win.C1FlexGrid.CheckEnum.Checked)
                 {
-                    decimal mDepreciationVal = decimal.Parse(grdPost[grdPost.Row, grdPost.Cols["fldvalMdepre"].Index].ToString());
+                    decimal mDepreciationVal = decimal.Parse(grdPost[grdPost.Row, grdPost.Cols["MonthlyDepr"].Index].ToString());
                     if (mDepreciationVal == 0)
                     {
                         string fixedAsset = grdPost[grdPost.Row, grdPost.Cols["AssetName"].Index].ToString();

@@ -109,9 +109,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             departments.Insert(1, row);
 
             cmbDept.DataSource = departments;
-            cmbDept.Splits[0].DisplayColumns["departmentID"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
             cmbDept.Splits[0].DisplayColumns["departmentName"].AutoSize();
-            cmbDept.Splits[0].DisplayColumns["departmentNumber"].AutoSize();
+            cmbDept.Splits[0].DisplayColumns["departmentID"].AutoSize();
             cmbDept.ValueMember = "departmentName";
             // Index 0 is the "all departments" row inserted above.
             cmbDept.SelectedIndex = 0;

@@ -54,15 +54,15 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             invs = glc.populateChartOfAccounts(gcoa.headerAccount, gcoa.totalAccount);
             cmbInvAcctNum.DataSource = invs;
-            cmbInvAcctNum.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            cmbInvAcctNum.Splits[0].DisplayColumns["updCounter"].Visible = false;
-            cmbInvAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
-            cmbInvAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbInvAcctNum.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbInvAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbInvAcctNum.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbInvAcctNum.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbInvAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbInvAcctNum.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
             // The display member is the number while the value member is the row id. Text
             // therefore holds the number that float.Parse reads later.
-            cmbInvAcctNum.ValueMember = "idChartOfAccounts";
+            cmbInvAcctNum.ValueMember = "id";
             cmbInvAcctNum.DisplayMember = "accountNumber";
             cmbInvAcctNum.ColumnHeaders = false;
             cmbInvAcctNum.ExtendRightColumn = true;
@@ -86,12 +86,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             // populateChartOfAccounts. Both lists hold the same rows.
             invAcctNames = invs.OrderBy(i => i.accountName).ToList();
             cmbInvAcctName.DataSource = invAcctNames;
-            cmbInvAcctName.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            cmbInvAcctName.Splits[0].DisplayColumns["updCounter"].Visible = false;
-            cmbInvAcctName.Splits[0].DisplayColumns["accountActive"].Visible = false;
-            cmbInvAcctName.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbInvAcctName.Splits[0].DisplayColumns["id"].Visible = false;
             cmbInvAcctName.Splits[0].DisplayColumns["idGroup"].Visible = false;
-            cmbInvAcctName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbInvAcctName.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbInvAcctName.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbInvAcctName.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbInvAcctName.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbInvAcctName.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
             // The value member is the account number, so picking a name yields its number without
             // another lookup.
@@ -109,13 +109,13 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             begInvs = glc.populateChartOfAccounts(gcoa.headerAccount, gcoa.totalAccount);
             cmbBegInvAcctNum.DataSource = begInvs;
-            cmbBegInvAcctNum.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            cmbBegInvAcctNum.Splits[0].DisplayColumns["updCounter"].Visible = false;
-            cmbBegInvAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
-            cmbBegInvAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbBegInvAcctNum.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbBegInvAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbBegInvAcctNum.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbBegInvAcctNum.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbBegInvAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbBegInvAcctNum.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
-            cmbBegInvAcctNum.ValueMember = "idChartOfAccounts";
+            cmbBegInvAcctNum.ValueMember = "id";
             cmbBegInvAcctNum.DisplayMember = "accountNumber";
             cmbBegInvAcctNum.ColumnHeaders = false;
             cmbBegInvAcctNum.ExtendRightColumn = true;
@@ -134,12 +134,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             begInvAcctNames = new List<ChartOfAccountsTable>();
             begInvAcctNames = begInvs.OrderBy(i => i.accountName).ToList();
             cmbBegInvAcctName.DataSource = begInvAcctNames;
-            cmbBegInvAcctName.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            cmbBegInvAcctName.Splits[0].DisplayColumns["updCounter"].Visible = false;
-            cmbBegInvAcctName.Splits[0].DisplayColumns["accountActive"].Visible = false;
-            cmbBegInvAcctName.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbBegInvAcctName.Splits[0].DisplayColumns["id"].Visible = false;
             cmbBegInvAcctName.Splits[0].DisplayColumns["idGroup"].Visible = false;
-            cmbBegInvAcctName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbBegInvAcctName.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbBegInvAcctName.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbBegInvAcctName.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbBegInvAcctName.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbBegInvAcctName.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
             cmbBegInvAcctName.ValueMember = "accountNumber";
             cmbBegInvAcctName.DisplayMember = "accountName";
@@ -155,13 +155,13 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             endInvs = glc.populateChartOfAccounts(gcoa.headerAccount, gcoa.totalAccount);
             cmbEndInvAcctNum.DataSource = endInvs;
-            cmbEndInvAcctNum.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            cmbEndInvAcctNum.Splits[0].DisplayColumns["updCounter"].Visible = false;
-            cmbEndInvAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
-            cmbEndInvAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbEndInvAcctNum.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbEndInvAcctNum.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbEndInvAcctNum.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbEndInvAcctNum.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbEndInvAcctNum.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbEndInvAcctNum.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
-            cmbEndInvAcctNum.ValueMember = "idChartOfAccounts";
+            cmbEndInvAcctNum.ValueMember = "id";
             cmbEndInvAcctNum.DisplayMember = "accountNumber";
             cmbEndInvAcctNum.ColumnHeaders = false;
             cmbEndInvAcctNum.ExtendRightColumn = true;
@@ -180,12 +180,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             endInvAcctNames = new List<ChartOfAccountsTable>();
             endInvAcctNames = endInvs.OrderBy(i => i.accountName).ToList();
             cmbEndInvAcctName.DataSource = endInvAcctNames;
-            cmbEndInvAcctName.Splits[0].DisplayColumns["idChartOfAccounts"].Visible = false;
-            cmbEndInvAcctName.Splits[0].DisplayColumns["updCounter"].Visible = false;
-            cmbEndInvAcctName.Splits[0].DisplayColumns["accountActive"].Visible = false;
-            cmbEndInvAcctName.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbEndInvAcctName.Splits[0].DisplayColumns["id"].Visible = false;
             cmbEndInvAcctName.Splits[0].DisplayColumns["idGroup"].Visible = false;
-            cmbEndInvAcctName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbEndInvAcctName.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbEndInvAcctName.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbEndInvAcctName.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbEndInvAcctName.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbEndInvAcctName.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
             cmbEndInvAcctName.ValueMember = "accountNumber";
             cmbEndInvAcctName.DisplayMember = "accountName";

@@ -70,16 +70,18 @@ namespace WindowsApplication_GL.Presentation_Layer
             depts = deptSpecialCase(depts);
             cmbDept.DataSource = depts;
 
-            cmbDept.Splits[0].DisplayColumns["isActive"].Visible = false;
-            cmbDept.Splits[0].DisplayColumns["departmentDescription"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
+            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             cmbDept.ValueMember = "departmentID";
             cmbDept.DisplayMember = "departmentID";
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
             int col1Width = getDropDownWidthCol1(this.cmbDept, "departmentID");
-            int col2Width = getDropDownWidthCol2(this.cmbDept, "departmentDescription");
+            int col2Width = getDropDownWidthCol2(this.cmbDept, "departmentName");
             cmbDept.Splits[0].DisplayColumns["departmentID"].Width = col1Width;
-            cmbDept.Splits[0].DisplayColumns["departmentDescription"].Width = col2Width;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = col2Width;
             // The drop-down is exactly as wide as the two measured columns combined, so neither
             // column gets clipped.
             cmbDept.DropDownWidth = col1Width + col2Width;

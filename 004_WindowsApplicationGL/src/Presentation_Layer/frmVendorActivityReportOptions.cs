@@ -126,18 +126,21 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             cmbVendorId.BackColor = Color.White;
 
+            cmbVendorId.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["comments"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["federalId"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["type1099"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
             cmbVendorId.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbVendorId.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
-            cmbVendorId.Splits[0].DisplayColumns["balance"].Visible = false;
 
-            cmbVendorId.Splits[0].DisplayColumns["address1"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["address2"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["address3"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["phone"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["city"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["state"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["zipCode"].Visible = false;
-            cmbVendorId.Splits[0].DisplayColumns["is1099"].Visible = false;
 
             cmbVendorId.ValueMember = "vendorID";
             cmbVendorId.DisplayMember = "vendorID";
@@ -148,10 +151,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The two column widths are measured from the bound rows, so the DataSource must be
             // set before this point. The dropdown width is their sum.
             int c1wargin = getDropDownWidthCol1(cmbVendorId, "vendorID");
-            int c2wargin = getDropDownWidthCol2(cmbVendorId, "name");
+            int c2wargin = getDropDownWidthCol2(cmbVendorId, "vendorName");
 
             cmbVendorId.Splits[0].DisplayColumns["vendorID"].Width = c1wargin;
-            cmbVendorId.Splits[0].DisplayColumns["name"].Width = c2wargin;
+            cmbVendorId.Splits[0].DisplayColumns["vendorName"].Width = c2wargin;
             cmbVendorId.DropDownWidth = c1wargin + c2wargin;           
         }
 
@@ -164,6 +167,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             cmbDept.DataSource = depts;
             cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
             cmbDept.Splits[0].DisplayColumns["departmentID"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Center;
 
@@ -174,10 +179,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             cmbDept.ExtendRightColumn = true;
             int c1wargin = getDropDownWidthCol1(cmbDept, "departmentID");
-            int c2wargin = getDropDownWidthCol2(cmbDept, "name");
+            int c2wargin = getDropDownWidthCol2(cmbDept, "departmentName");
 
             cmbDept.Splits[0].DisplayColumns["departmentID"].Width = c1wargin;
-            cmbDept.Splits[0].DisplayColumns["name"].Width = c2wargin;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = c2wargin;
             cmbDept.DropDownWidth = c1wargin + c2wargin;
         }
 
@@ -232,11 +237,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbDebitAccount.DataSource = coas;
             cmbDebitAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbDebitAccount.Splits[0].DisplayColumns["headerAccount"].Visible = false;
-            cmbDebitAccount.Splits[0].DisplayColumns["name"].Visible = false;
-            cmbDebitAccount.Splits[0].DisplayColumns["typeOfAccount"].Visible = false;
+            cmbDebitAccount.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbDebitAccount.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbDebitAccount.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbDebitAccount.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbDebitAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
 
-            cmbDebitAccount.Splits[0].DisplayColumns["accumulationMethod"].Visible = false;
 
             cmbDebitAccount.Splits[0].DisplayColumns["accountNumber"].AutoSize();
             cmbDebitAccount.Splits[0].DisplayColumns["accountName"].AutoSize();
@@ -260,11 +266,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbCreditAccount.DataSource = coas;
             cmbCreditAccount.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbCreditAccount.Splits[0].DisplayColumns["headerAccount"].Visible = false;
-            cmbCreditAccount.Splits[0].DisplayColumns["name"].Visible = false;
-            cmbCreditAccount.Splits[0].DisplayColumns["typeOfAccount"].Visible = false;
+            cmbCreditAccount.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCreditAccount.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCreditAccount.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCreditAccount.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCreditAccount.Splits[0].DisplayColumns["accountType"].Visible = false;
 
-            cmbCreditAccount.Splits[0].DisplayColumns["accumulationMethod"].Visible = false;
 
             cmbCreditAccount.Splits[0].DisplayColumns["accountNumber"].AutoSize();
             cmbCreditAccount.Splits[0].DisplayColumns["accountName"].AutoSize();

@@ -136,11 +136,11 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             cmbAccounts.DataSource = equityAccounts;
             if (equityAccounts == null) return;
-            cmbAccounts.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["description"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["type"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["debit_credit"].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns["dateCreated"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             cmbAccounts.ValueMember = "id";
             cmbAccounts.DisplayMember = "accountName";
