@@ -26,6 +26,16 @@ namespace AP.Tests
         static string template;
 
         /// <summary>
+        /// The registration an install leaves, from which the program finds its own folder (its
+        /// report layouts and chart templates): here, the folder the tests run the program from.
+        /// </summary>
+        static Company()
+        {
+            using (var key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\Classes\app.ap\Shell\Open\Command"))
+                key.SetValue("cmd", Path.GetDirectoryName(typeof(frmAPMain).Assembly.Location));
+        }
+
+        /// <summary>
         /// A company whose chart of accounts was made by the start's own prompt (the default chart,
         /// G/L setup with a December year end), with an AP account, accrual posting, a vendor and a
         /// checking account. The first company is built through the windows; later ones copy it.
