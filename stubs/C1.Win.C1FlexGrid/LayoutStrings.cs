@@ -28,7 +28,8 @@
 //   ("Arial, 9pt, style=Bold").
 //   Example: Normal{BackColor:White;}	Highlight{BackColor:LightSteelBlue;ForeColor:Black;}	Total{BackColor:LightYellow;}
 //
-// Null or empty strings change nothing.
+// Null or empty strings change nothing; so does a ColumnInfo without a comma, which is no layout (the
+// key text a hidden-string helper gives, e.g. "987298").
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -42,7 +43,7 @@ namespace C1.Win.C1FlexGrid
     {
         public static void ApplyColumnInfo(C1FlexGrid grid, string info)
         {
-            if (string.IsNullOrWhiteSpace(info)) return;
+            if (string.IsNullOrWhiteSpace(info) || info.IndexOf(',') < 0) return;
             int colon = info.IndexOf("Columns:", StringComparison.OrdinalIgnoreCase);
             string head = colon >= 0 ? info.Substring(0, colon) : info;
             string body = colon >= 0 ? info.Substring(colon + "Columns:".Length) : "";
