@@ -850,6 +850,9 @@ namespace C1.Win.C1Ribbon
             syncing = true;
             number.Minimum = minimum;
             number.Maximum = maximum;
+            // The text first: Mono's NumericUpDown reads a text typed or set earlier back into its
+            // Value before it takes a new one, and would later hand that older value back.
+            number.Text = value.ToString(CultureInfo.CurrentCulture);
             number.Value = value;
             if (font != null) number.Font = font;
             if (!foreColorTextBox.IsEmpty) number.ForeColor = foreColorTextBox;
