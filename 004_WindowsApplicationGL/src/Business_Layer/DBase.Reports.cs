@@ -231,10 +231,14 @@ namespace WindowsApplication_GL.Business_Layer
 
         public List<ReportPLTable> readPLTable(ReportOptions options)
         {
+            // The income statement matches these rows to an account by its id, kept here in
+            // accountNumber, and adds up their net amount (credits negative).
             return readPostings(options).Select(p => new ReportPLTable
             {
-                accountNumber = p.accountNumber,
+                accountNumber = p.idAccount,
                 accountNumberString = p.accountNumber.ToString(),
+                fromToAccountTotal = p.debitAmount + p.creditAmount,
+                ytdAccountTotal = p.debitAmount + p.creditAmount,
                 accountName = p.accountName,
                 debitAmount = p.debitAmount,
                 creditAmount = p.creditAmount,

@@ -228,19 +228,20 @@ namespace WindowsApplication_GL.Presentation_Layer
         private string getTheOptionsChosen()
         {
             string options = string.Empty;
-            // The option string always starts with "0", and codes are appended space-separated.
-            // With both boxes checked the result is "0 3 4"; with neither it is "0".
+            // The option string always starts with "0", and codes are appended '|'-separated, as
+            // frmReportBalanceSheetNew splits them. With both boxes checked the result is "0|3|4";
+            // with neither it is "0".
             options = "0";
 
             if (this.chkBoxPrintSupportingSchedule.Checked)
             {
-                options += " 3";
+                options += "|3";
                 
             }
 
             if (this.chkBoxPrintCoverSheet.Checked)
             {
-                options += " 4";
+                options += "|4";
             }
 
 

@@ -171,44 +171,48 @@ namespace WindowsApplication_GL.Presentation_Layer
             dateEnding.Value = dt2;
         }
 
+        /// <summary>
+        /// The layout code frmReportPLNew reads: IS1 to IS4 for the statement, IS5 to IS8 for the
+        /// supporting schedule; one more with the year to date column, two more without the
+        /// percentages. For example the statement with year to date and no percentages is IS4.
+        /// </summary>
         private string optionsSelectedForThisReport(string reportName)
         {
-            string optionsSelected = string.Empty;
+            int layout = reportName == "P&L" ? 1 : 5;
 
             if (chkBoxPrintPLYearToDate.Checked)
             {
-                optionsSelected = optionsSelected + ",YTD";
+                layout = layout + 1;
             }
             if (chkBoxEliminatePercentageSign.Checked)
             {
-                optionsSelected = optionsSelected + ",%_free";
+                layout = layout + 2;
             }
 
-            return (reportName + optionsSelected);
+            return "IS" + layout;
         }
 
         /// <summary>
-        /// The result is a semicolon-terminated list of sections, with flags after commas. For
-        /// example, YTD plus the supporting schedule and the cover sheet give
-        /// "P&amp;L,YTD;Supp-Schedule,YTD;CoverLetter;".
+        /// The result is a '|'-separated list of what frmReportPLNew prints. For example, YTD plus
+        /// the supporting schedule and the cover sheet give "IS2|IS6|CS|".
         /// </summary>
         private string getTheOptionsChosen()
         {
             string optionsChosen = string.Empty;
 
-            optionsChosen = optionsSelectedForThisReport("P&L") + ";";
+            optionsChosen = optionsSelectedForThisReport("P&L") + "|";
 
             if (chkBoxPrintSupportingSchedule.Checked)
             {
-                optionsChosen = optionsChosen + optionsSelectedForThisReport("Supp-Schedule") + ";";
+                optionsChosen = optionsChosen + optionsSelectedForThisReport("Supp-Schedule") + "|";
             }
             if (chkBoxPrintCoverSheet.Checked)
             {
-                optionsChosen = optionsChosen + "CoverLetter;";
+                optionsChosen = optionsChosen + "CS|";
             }
             if (chkBoxPrintDisclaimerLetter.Checked)
             {
-                optionsChosen = optionsChosen + "Disclaimer;";
+                optionsChosen = optionsChosen + "DL|";
             }
 
             return optionsChosen;

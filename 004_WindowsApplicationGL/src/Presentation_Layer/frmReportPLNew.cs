@@ -264,7 +264,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // The path is the report folder, then the chosen template name used as a
                     // folder, then the base file name. With numbers left out, this gives
                     // reportPath + "IncomeStatementSLV1b.c1r\IncomeStatementSLV1.c1r".
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementSLV1.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementSLV1.c1r";
                     createTheReport(reportLayout, fileName, buildDataForPLReport(options));
                 }
 
@@ -280,7 +280,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         reportLayout = "ISCTV";
                         templateName = "IncomeStatementCTV1b.c1r";
                     }
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementCTV1.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementCTV1.c1r";
                     createTheReport(reportLayout, fileName, buildDataForPLReport(options));
                 }
 
@@ -299,7 +299,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         reportLayout = "ISS2L";
                         templateName = "IncomeStatementSLV2b.c1r";
                     }
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementSLV2.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementSLV2.c1r";
                     createTheReport(reportLayout, fileName, buildDataForPLReport(options));
                 }
 
@@ -316,7 +316,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         reportLayout = "ISCTV2";
                         templateName = "IncomeStatementCTV2b.c1r";
                     }
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementCTV2.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementCTV2.c1r";
                     createTheReport(reportLayout, fileName, buildDataForPLReport(options));
                 }
 
@@ -332,7 +332,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         reportLayout = "ISSLSP";
                         templateName = "IncomeStatementSLSupV1b.c1r";
                     }
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementSLSupV1.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementSLSupV1.c1r";
                     // Layouts IS5 to IS8 take their data from the supporting-schedule builder. IS1
                     // to IS4 use the plain income statement builder.
                     createTheReport(reportLayout, fileName, buildDataForPLSupportingScheduleReport(options));
@@ -350,7 +350,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         reportLayout = "ISCTSP";
                         templateName = "IncomeStatementCTSV1b.c1r";
                     }
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementCTSV1.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementCTSV1.c1r";
                     createTheReport(reportLayout, fileName, buildDataForPLSupportingScheduleReport(options));
                 }
 
@@ -369,7 +369,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         reportLayout = "ISS2SP";
                         templateName = "IncomeStatementSLSupV2b.c1r";
                     }
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementSLSupV2.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementSLSupV2.c1r";
                     createTheReport(reportLayout, fileName, buildDataForPLSupportingScheduleReport(options));
                 }
 
@@ -387,7 +387,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         reportLayout = "ISCTSP2";
                         templateName = "IncomeStatementCTSV2b.c1r";
                     }
-                    fileName = reportPath + templateName + "\\" + "IncomeStatementCTSV2.c1r";
+                    fileName = reportPath + templateName + "/" + "IncomeStatementCTSV2.c1r";
                     createTheReport(reportLayout, fileName, buildDataForPLSupportingScheduleReport(options));
                 }
 
