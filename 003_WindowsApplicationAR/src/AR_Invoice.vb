@@ -377,7 +377,8 @@ Friend Class AR_Invoice
             If fgInvoiceDetails(intRow, 3) IsNot Nothing AndAlso IsNumeric(fgInvoiceDetails(intRow, 3)) Then d.UnitPrice = CDec(fgInvoiceDetails(intRow, 3))
             d.Amount = ConvertStringToDecimal(fgInvoiceDetails(intRow, 4) & "")
             d.Taxable = CBool(If(fgInvoiceDetails(intRow, 5), False))
-            d.EntryType = fgInvoiceDetails(intRow, 7) & ""
+            ' A line typed on the screen is a charge, entry type "1", the type Post to G/L books.
+            d.EntryType = If(String.IsNullOrEmpty(fgInvoiceDetails(intRow, 7) & ""), "1", fgInvoiceDetails(intRow, 7) & "")
             lst.Add(d)
         Next
         Return lst

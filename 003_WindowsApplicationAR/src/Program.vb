@@ -27,6 +27,7 @@ Module Program
         If args.Length > 9 Then frmMain.m_UserID = CLng(args(9))
 
         CreateCompanyDatabase(frmMain.m_strConnectionString)
+        CreateCompanySetupFile(frmMain.m_strDatabasePath & frmMain.m_strMyCompanyID & gsCOMPANY_INF_FILE_NAME)
 
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
@@ -48,6 +49,16 @@ Module Program
         Using db As New MyDatabaseContext(connectionString)
             db.CreateDatabase()
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Gives a company without a setup options file the shipped one (_config/Setup_Options.xml:
+    ''' every option off, no posting method chosen yet), which the setup screen then fills in.
+    ''' </summary>
+    Friend Sub CreateCompanySetupFile(ByVal file As String)
+        If IO.File.Exists(file) Then Return
+        Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(file)))
+        IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "_config", "Setup_Options.xml"), file)
     End Sub
 
 End Module
