@@ -211,28 +211,29 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Return the Department options.
+        /// Return the reports to print.
         /// </summary>
-        /// <returns>report options for the header</returns>
+        /// <returns>the report names, '|'-separated</returns>
         private String getTheOptionsChosen()
         {
+            // The '|'-separated report names frmReportPLComparativeNew prints.
             String optionschosen = string.Empty;
-            optionschosen = "Departments: ";
+            optionschosen = "OPTION A - Indicated Dates Only";
 
             if (chkBoxTwoYearsEarlier.Checked)
             {
-                optionschosen += "2 YEARS EARLIER ";
+                optionschosen = "OPTION B - Indicated Dates & 2x Prior Year Comparison";
             }
 
 
             if (chkBoxPrintCoverSheet.Checked)
             {
-                optionschosen += "WITH COVER SHEET ";
+                optionschosen += "|Cover Sheet";
             }
 
             if (chkBoxPrintDisclaimerLetter.Checked)
             {
-                optionschosen += "WITH DISCLAIMER LETTER ";
+                optionschosen += "|Disclaimer Letter";
             }
 
             return optionschosen;

@@ -1662,14 +1662,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // This path puts the file name both as a folder and as the file inside
                     // reportPath, while the all-departments handler loads the _c1r file directly
                     // from reportPath.
-                    filename = reportPath + file + @"\" + "BSCReport.xml";
+                    filename = reportPath + file + @"/" + "BSCReport.xml";
                     createTheReport(reportName, filename, buildDataForBSComparativeReport(options));
                 }
                 if (o.Equals("Supporting Schedule"))
                 {
                     reportName = "BSCSupportingScheduleReport";
                     file = "BSCSupportingScheduleReport.xml";
-                    filename = reportPath + file + @"\" + "BSCSupportingScheduleReport.xml";
+                    filename = reportPath + file + @"/" + "BSCSupportingScheduleReport.xml";
                     createTheReport(reportName, filename, buildDataForBSComparativeSupportingScheduleReport(options));
                 }
                 if (o.Equals("Report Cover Sheet"))

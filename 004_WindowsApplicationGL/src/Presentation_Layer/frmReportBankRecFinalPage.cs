@@ -85,9 +85,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             string reportFileXml = string.Empty;
             string xx = string.Empty;
             xx = @"ReportFormBRASB.xml";
-            // The path is reportPath + "ReportFormBRASB.xml" + "\GL_BankRecFinalPage.xml", so
+            // The path is reportPath + "ReportFormBRASB.xml" + "/GL_BankRecFinalPage.xml", so
             // reportPath must already end with a separator for the folder name to join.
-            reportFileXml = reportPath + xx + @"\GL_BankRecFinalPage.xml";
+            reportFileXml = reportPath + xx + @"/GL_BankRecFinalPage.xml";
 
             createTheReport(reportName, reportFileXml, buildDataForBankRecFinalPage(bankRecEntries));
         }

@@ -234,7 +234,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             xx = @"ReportFormBRASB.xml";
             // reportPath must end with a separator, as the folder name is joined to it with no
             // separator added.
-            reportFileXml = reportPath + xx + @"\GL_BankRecListOfChecks.xml";
+            reportFileXml = reportPath + xx + @"/GL_BankRecListOfChecks.xml";
 
             createTheReport(reportName, reportFileXml, buildDataForBankRecListOfChecks(bankRecCreditEntries));
         }

@@ -225,7 +225,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             string fileLocationAndName = string.Empty;
 
-            fileLocationAndName = "\\BankRec_ListOfDeposits_LV1_17032021.xml";
+            fileLocationAndName = "/BankRec_ListOfDeposits_LV1_17032021.xml";
             fileNameXML = reportPath + fileLocationAndName;
 
             createTheReport(reportName, fileNameXML, buildDataForBankRecListOfDeposits(bankRecDebitEntries));

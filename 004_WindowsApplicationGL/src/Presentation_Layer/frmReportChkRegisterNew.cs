@@ -221,7 +221,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (options.optionsChosen.Equals("Cash Book"))
             {
-                filePath = "\\Report_Templates\\Deposit_And_Check_Register_Report.xml";
+                filePath = "/Report_Templates/Deposit_And_Check_Register_Report.xml";
                 reportFileXml = reportPath + filePath;
 
                 List<ReportChkRegisterTable> depositReportData = new List<ReportChkRegisterTable>();
@@ -254,7 +254,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else if (options.optionsChosen.Equals("Check Register"))
             {
-                filePath = "\\Report_Templates\\Check_Register_Report_New_Running_Balance.xml";
+                filePath = "/Report_Templates/Check_Register_Report_New_Running_Balance.xml";
                 reportFileXml = reportPath + filePath;
 
                 List<ReportChkRegisterTable> checkReportData = new List<ReportChkRegisterTable>();
@@ -286,13 +286,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (options.optionsChosen.Equals("Cash Book"))
             {
-                filePath = "\\Report_Templates\\Deposit_And_Check_Register_Report.xml";
+                filePath = "/Report_Templates/Deposit_And_Check_Register_Report.xml";
                 reportFileXml = reportPath + filePath;
                 createTheReport(reportName, reportFileXml, buildDataForChkRegisterReport(options));
             }
             else if (options.optionsChosen.Equals("Check Register"))
             {
-                filePath = "\\Report_Templates\\Check_Register_Report_New_Running_Balance.xml";
+                filePath = "/Report_Templates/Check_Register_Report_New_Running_Balance.xml";
                 reportFileXml = reportPath + filePath;
                 createTheReport(reportName, reportFileXml, buildDataForChkRegisterRunningBalanceReport(options));
             }

@@ -56,9 +56,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             string reportName = "FixedAssets";
             string reportXmlFile = string.Empty;
-            const string subFolder = @"\FixedAssetsReports\";
-            // The report path has no trailing backslash, so the subfolder carries both of its own
-            // separators.
+            const string subFolder = @"/FixedAssetsReports/";
+            // The subfolder carries both of its own separators.
             reportXmlFile = reportPath + subFolder + "FixedAssetsRptLayout1.xml";
 
             // Create the report

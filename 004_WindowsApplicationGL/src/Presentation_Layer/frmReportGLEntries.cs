@@ -71,7 +71,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             string reportName = "GLEntries";
             string reportXmlFile = string.Empty;
-            const string subFolder = @"\GLEntriesReports\";
+            const string subFolder = @"/GLEntriesReports/";
             reportXmlFile = reportPath + subFolder + "GLEntriesRptLayout1.xml";
             // Create the report
             createTheReport(reportName, reportXmlFile, buildDataForGLEntries(glPrintEntries));

@@ -103,7 +103,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // The layout file is found at reportPath\Letter\VendorLedgerReport.xml, and reportName
             // must match a report defined in that file.
-            reportFileXml = reportPath + "\\" + format + "\\" + "VendorLedgerReport" + ".xml";
+            reportFileXml = reportPath + "/" + format + "/" + "VendorLedgerReport" + ".xml";
 
             createTheReport(reportName, reportFileXml, buildDataForVendorLedgerReport(options));
         }
