@@ -40,7 +40,7 @@ Module Module_CA
             ' ToList runs the query once, so the description filter below runs in memory on every
             ' row for the state, year and quarter.
             objResult = (From objRec In objDataContext.PR_TaxInformation
-                         Where objRec.State.Equals("TX") AndAlso _
+                         Where objRec.State.Equals("California") AndAlso _
                                       objRec.Year.Equals(intYear) AndAlso _
                                       objRec.Quarter.Equals(intQuarter)
                          Select New With {objRec.PR_Descriptions.Description,
@@ -106,7 +106,7 @@ Module Module_CA
                               CDate(register.CheckDate) <= datLastDay AndAlso
                               register.CheckType.Equals(2) And
                               deduction.PostID = register.Id And
-                              deduction.StateCode = "TX" And
+                              deduction.StateCode = "CA" And
                               deduction.IdDescription = CLng(DeductionId)
                         Select deduction.Amount
 

@@ -1,0 +1,96 @@
+Imports System.Windows.Forms
+Imports MelneRex.MelneRex
+Imports WindowsApplication_PR
+
+''' <summary>
+''' The federal and state tax returns as the main window opens them from its ribbon for the year
+''' and quarter chosen there, filled from the payroll checks of that period and printed to PDF.
+''' </summary>
+Public Class TaxFormTests
+    Implements IDisposable
+
+    Private ReadOnly co As New TaxFormCompany
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        co.Dispose()
+    End Sub
+
+    ''' <summary>A button of the federal tab, by its place in the tab's group (after the year and quarter boxes).</summary>
+    Private Function FederalButton(ByVal index As Integer) As C1.Win.C1Ribbon.RibbonItem
+        Return co.FederalTab.Groups(0).Items(index)
+    End Function
+
+    Private ReadOnly Property Button940 As C1.Win.C1Ribbon.RibbonItem
+        Get
+            Return FederalButton(3)
+        End Get
+    End Property
+
+    ''' <summary>Twelve monthly checks of one gross with 10% federal, social security and Medicare withheld.</summary>
+    Private Sub PayMonthly(ByVal employee As Long, ByVal year As Integer, ByVal gross As Decimal)
+        For m = 1 To 12
+            co.AddCheck(employee, New Date(year, m, 15), gross, "CA", (PR_DeductionDefault._FederalWT, gross / 10), (PR_DeductionDefault._SocialSecurity, gross * 0.062D), (PR_DeductionDefault._Medicare, gross * 0.0145D))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Form940_TotalsTheYearsWagesUpToEachEmployeesFutaBase_AndPrintsThem()
+        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2026, 3000D)
+        PayMonthly(co.AddEmployee("2", "Chen", "CA"), 2026, 1000D)
+        co.ChoosePeriod(co.FederalTab, 2026, 4)
+
+        Dim form As PR_940_26 = Nothing
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  form = DirectCast(f, PR_940_26)
+                                                  shown = {form.TextBox28.Text, form.TextBox58.Text, form.TextBox19.Text, form.TextBox20.Text}
+                                                  f.BeginInvoke(Sub()
+                                                                    form.ActPrint.PerformClick()
+                                                                    form.ActCancel.PerformClick()
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, Button940))
+
+        ' Line 3 total payments, line 5 the part of each employee's pay above the 7,000 base, line 7
+        ' the taxable FUTA wages and line 8 the tax at 0.6%.
+        Assert.Equal({"48,000.00", "34,000.00", "14,000.00", "84.00"}, shown)
+        Assert.True(form.IsDisposed OrElse Not form.Visible)
+        Assert.Contains("48,000", text)
+        Assert.Contains("14,000", text)
+        Assert.Contains("84", text)
+        Assert.Contains("Sample Payroll Co", text)
+    End Sub
+
+    ''' <summary>Which screen a federal button opens for a year (and quarter): each year has its own version of the return.</summary>
+    <Theory>
+    <InlineData(3, 2021, 4, "PR_940_20")>
+    <InlineData(3, 2024, 4, "PR_940_23")>
+    <InlineData(3, 2025, 4, "PR_940_25")>
+    <InlineData(4, 2021, 1, "PR_941_21")>
+    <InlineData(4, 2021, 2, "PR_941_21_Q2")>
+    <InlineData(4, 2022, 3, "PR_941_22")>
+    <InlineData(4, 2023, 3, "PR_941_23")>
+    <InlineData(4, 2025, 3, "PR_941_24")>
+    <InlineData(4, 2026, 3, "PR_941_26")>
+    <InlineData(6, 2021, 4, "PR_943_21")>
+    <InlineData(6, 2023, 4, "PR_943_23")>
+    <InlineData(6, 2024, 4, "PR_943_24")>
+    <InlineData(6, 2026, 4, "PR_943_25")>
+    <InlineData(7, 2023, 4, "PR_944_21")>
+    <InlineData(7, 2024, 4, "PR_944_24")>
+    <InlineData(7, 2025, 4, "PR_944_25")>
+    <InlineData(7, 2026, 4, "PR_944_26")>
+    <InlineData(10, 2022, 4, "PR_W2c")>
+    <InlineData(10, 2025, 4, "PR_W2c_23")>
+    <InlineData(10, 2026, 4, "PR_W2c_26")>
+    <InlineData(12, 2023, 4, "PR_W3c_23")>
+    <InlineData(12, 2024, 4, "PR_W3c_24")>
+    Public Sub EachYearOpensItsOwnVersionOfTheReturn(ByVal button As Integer, ByVal year As Integer, ByVal quarter As Integer, ByVal screen As String)
+        co.ChoosePeriod(co.FederalTab, year, quarter)
+        Dim opened As New List(Of String)
+        TaxFormCompany.Answering(Sub(f)
+                                     opened.Add(f.GetType.Name)
+                                     f.BeginInvoke(Sub() f.Close())
+                                 End Sub, Sub() co.Press(co.FederalTab, FederalButton(button)))
+        Assert.Equal({screen}, opened.ToArray)
+    End Sub
+End Class
