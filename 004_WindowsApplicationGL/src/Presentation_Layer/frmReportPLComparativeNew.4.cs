@@ -52,7 +52,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<ReportPLComparativeTable> entries = new List<ReportPLComparativeTable>();
             ReportPLComparativeTable entry = null;
             var endPeriod = options.startDate.Value;
-            var accounts = coas.FindAll(a => a.accountType == options.accountType);
+            var accounts = coas.FindAll(a => a.accountNumber >= options.startAccountNumber && a.accountNumber <= options.endAccountNumber);
             List<ReportPLComparativeTable> currPeriodEntries = setCurrPeriodEntries(options);
             List<ReportPLComparativeTable> priorYearCurrPeriodEntries = setPriorYearCurrPeriodEntries(options);
             List<ReportPLComparativeTable> ytdEntries = setYtdEntries(options);
