@@ -154,7 +154,7 @@ Partial Class PR_941_21
             ReDim arMedicareEmployerTax(4, 32)  'Update Change 09/30/2013
 
 
-            NewGetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, arEmployeesWages, arFederalTaxWithheld, arMedicareAdditionalTaxAmount, arMedicareAddWithheldBySSPayback, arMedicareEmployerTax, 0, False)
+            GetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, arEmployeesWages, arFederalTaxWithheld, arMedicareAdditionalTaxAmount, arMedicareAddWithheldBySSPayback, arMedicareEmployerTax, 0, False)
 
             Dim curSSContributionTotalAmount As Decimal = 0
             Dim curMedicareContributionTotalAmount As Decimal = 0

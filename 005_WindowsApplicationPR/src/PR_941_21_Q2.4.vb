@@ -30,7 +30,7 @@ Partial Class PR_941_21_Q2
         G = 0 : decI = 0 : M = 0 : Q = 0
 
         Try
-            NewGetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, Wages, TaxesTaken, TaxesWithheld, TaxesDeposited, LaborWages, 0, False)
+            GetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, Wages, TaxesTaken, TaxesWithheld, TaxesDeposited, LaborWages, 0, False)
 
             FederalTaxesWithheld_First = 0
             FederalTaxesWithheld_Second = 0

@@ -87,7 +87,7 @@ Partial Class PR_941_22
 
         Try
 
-            NewGetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, arrWages1, arrWages2, arrWages3, arrTips1, arrTips2, 0, False)
+            GetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, arrWages1, arrWages2, arrWages3, arrTips1, arrTips2, 0, False)
             Dim SSDue As Decimal
             Dim MDCDue As Decimal
 

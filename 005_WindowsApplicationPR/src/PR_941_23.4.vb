@@ -37,7 +37,7 @@ Partial Class PR_941_23
         dblMonth3_TaxRate = 0
 
         Try
-            NewGetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, WagesTipsAndOtherComp, dblAccrualTypeTips, dblMedicare, dblSocialSecurity, dblAdditionalMedicare, PR_EmployeeType._941)
+            GetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, WagesTipsAndOtherComp, dblAccrualTypeTips, dblMedicare, dblSocialSecurity, dblAdditionalMedicare, PR_EmployeeType._941)
 
             Dim dblMonth As Decimal
             Dim intColumnNumber As Integer

@@ -30,7 +30,7 @@ Partial Friend Class PR_943_21
         Dim dblDayTot As Decimal
 
         Try
-            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, dblEmployeeTips, dblEmployeeCheckedTips,
+            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, dblEmployeeTips, dblEmployeeCheckedTips,
                                                   dblEmployeeWagesToSSTax, dblEmployeeWagesToMedTax, dblEmployeeWagesToHiMedTax, 2, True)
 
             FedLiab = 0

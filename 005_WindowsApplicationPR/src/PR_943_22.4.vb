@@ -24,7 +24,7 @@ Partial Class PR_943_22
         ' unused.
         Dim GM(12, 31) As Decimal, CM(12, 31) As Decimal, q11(12, 31) As Decimal, TF(12, 31) As Decimal, BP(12, 31) As Decimal
         Try
-            Call NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, GM, CM, q11, TF, BP, PR_EmployeeType._943, True)
+            Call GetTaxLiabilityForEmployee(datFirstDay, datLastDay, GM, CM, q11, TF, BP, PR_EmployeeType._943, True)
 
             ' We need to add values for q11 (box 5c) and TF(box5f)
             Dim AllMonths, AllDays, FederalWT, FederalAmount As Decimal

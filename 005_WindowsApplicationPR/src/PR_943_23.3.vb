@@ -25,7 +25,7 @@ Partial Class PR_943_23
 
         Try
 
-            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, SSWage, SSTips, MedWage, MedTips, AddHiMed, PR_EmployeeType._943, True)
+            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, SSWage, SSTips, MedWage, MedTips, AddHiMed, PR_EmployeeType._943, True)
 
             dblSSDeposit = 0
             dblTotal = 0

@@ -31,7 +31,7 @@ Partial Class PR_943_24
         Try
             ' Fills the five grids by month and day. The tax below is worked out from these grids
             ' alone.
-            Module_Calculation.NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, dblWagesR, dblWagesS, dblWagesM, dblWagesA, dblTaxableWages, 2, True)
+            Module_Calculation.GetTaxLiabilityForEmployee(datFirstDay, datLastDay, dblWagesR, dblWagesS, dblWagesM, dblWagesA, dblTaxableWages, 2, True)
 
             dblTaxLiabForMonth = 0
             dblTotalTaxForThisRead = 0

@@ -32,7 +32,7 @@ Partial Class PR_943_25
         Dim Index As Integer
 
         Try
-            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, arrWagesToTax, arrWagesToEIC, arrWagesToSSTax, arrWagesToMedTax, arrWagesToAddHiMedTax, 2, True)
+            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, arrWagesToTax, arrWagesToEIC, arrWagesToSSTax, arrWagesToMedTax, arrWagesToAddHiMedTax, 2, True)
             dblTaxToSS = 0
             dblTotal = 0
 

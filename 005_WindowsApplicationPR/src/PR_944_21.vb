@@ -187,7 +187,7 @@ Partial Class PR_944_21
         Dim decFWT As Decimal
 
         Try
-            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, pvMonthly, pvTips, pvSSWages, pvMedWages, pvTemp, 0, True)
+            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, pvMonthly, pvTips, pvSSWages, pvMedWages, pvTemp, 0, True)
 
             tempSS = 0.0
             pvDay = 0.0

@@ -82,7 +82,7 @@ Partial Class PR_944_23
         Dim aryDollarsSS(13, 32) As Decimal
         Dim aryDollarsMed(13, 32) As Decimal
         Try
-            NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, aryDollarsWagesPaid, aryAllowanceDependant, aryDollarsSSTips, aryDollarsSS, aryDollarsMed, 0, True)
+            GetTaxLiabilityForEmployee(datFirstDay, datLastDay, aryDollarsWagesPaid, aryAllowanceDependant, aryDollarsSSTips, aryDollarsSS, aryDollarsMed, 0, True)
             Dim dblTotalRateDaily As Decimal = 0, dblAmountTotal As Decimal = 0
             Dim dblTotalMonhtlyRate As Decimal = 0, dblAllowances As Decimal = 0
             Dim datTime As Date

@@ -201,7 +201,7 @@ Partial Friend Class PR_944_24
         Dim decTotal, decTaxes, decFWT, decMonthTotal As Decimal
         Dim intMonth, intDay As Integer
         Try
-            Call NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, decRate4Wages1, decRate5Wages1, decRate4Wages2, decRate5Wages2, decRate3Wages, 0, True)
+            Call GetTaxLiabilityForEmployee(datFirstDay, datLastDay, decRate4Wages1, decRate5Wages1, decRate4Wages2, decRate5Wages2, decRate3Wages, 0, True)
             decTaxes = 0
             decMonthTotal = 0
             decTotal = 0

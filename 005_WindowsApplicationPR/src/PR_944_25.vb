@@ -183,7 +183,7 @@ Partial Class PR_944_25
         Dim intDay As Integer
 
         Try
-            Call NewGetTaxLiabilityForEmployee(datFirstDay,
+            Call GetTaxLiabilityForEmployee(datFirstDay,
                                                datLastDay,
                                                curFWT,
                                                curFWTOT,

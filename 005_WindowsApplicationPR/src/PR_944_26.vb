@@ -182,7 +182,7 @@ Partial Class PR_944_26
 
         Try
 
-            Call NewGetTaxLiabilityForEmployee(datFirstDay, datLastDay, arrHearnAmt, arrFicaSocSecAmt, arrFicaMedicareAmt, arrFwtAmt, arrAdditionalMedTaxAmt, 0, True)
+            Call GetTaxLiabilityForEmployee(datFirstDay, datLastDay, arrHearnAmt, arrFicaSocSecAmt, arrFicaMedicareAmt, arrFwtAmt, arrAdditionalMedTaxAmt, 0, True)
 
             Dim sglTempAmt As Decimal = 0
             Dim sglTotalQuaterly As Decimal = 0

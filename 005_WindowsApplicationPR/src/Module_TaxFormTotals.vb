@@ -1,0 +1,72 @@
+' Totals the federal returns ask of the payroll checks that no file had: written from their callers
+' over the company database (checks are Main_CheckRegister rows of type 2 that are not void, their
+' pay lines PR_PayInformation rows subject to the taxes their pay type PR_PayType marks).
+Partial Module Module_Calculation
+
+    ''' <summary>
+    ''' Goes through the payroll checks of the year up to datLastDay of the employees of one kind
+    ''' (PR_EmployeeType), each employee's checks in date order, and adds into the arrays at (month,
+    ''' day of the check): the employee's social security wages (up to the year's wage base), the
+    ''' employee's Medicare wages, the employer's social security wages (up to the wage base), the
+    ''' employer's Medicare wages, and the Medicare wages above the additional-Medicare threshold.
+    ''' With blnForAllYear the month is 1 to 12; otherwise only the checks of quarter g_Quarter are
+    ''' placed, month 1 to 3 within the quarter. Earlier checks only use up the limits. The arrays are
+    ''' added to, never cleared, so they need at least 13 (or 4) by 32 entries.
+    ''' </summary>
+    Friend Sub GetTaxLiabilityForEmployee(ByVal datFirstDay As Date, ByVal datLastDay As Date,
+                                          ByRef arrSSWages As Decimal(,), ByRef arrMedWages As Decimal(,),
+                                          ByRef arrEmployerSSWages As Decimal(,), ByRef arrEmployerMedWages As Decimal(,),
+                                          ByRef arrAddHiMedWages As Decimal(,), ByVal intEmpType As Integer,
+                                          Optional ByVal blnForAllYear As Boolean = False)
+        Dim datYearFirstDay As New Date(datFirstDay.Year, 1, 1)
+        Dim decSSLimit As Decimal = GetEmployerSocialSecurityTaxLimit(datYearFirstDay.Year)
+        Dim decHiMedLimit As Decimal = GetEmployeeHiMedicareWagesLimit(datYearFirstDay.Year, 0)
+        Try
+            Using db As New MyDatabaseContext(g_strConnectionString)
+                db.ObjectTrackingEnabled = False
+                Dim flags = PayTypeFlags(db)
+                Dim lines = (From p In PayrollPayLines(db, datYearFirstDay, datLastDay)
+                             Where p.Main_CheckRegister.PR_EmployeeInfo.EmpType = intEmpType
+                             Select p.IdDescription, p.TotalAmount, p.Main_CheckRegister.CheckDate, p.PostID, p.Main_CheckRegister.IdEmployee).ToList
+                Dim subject = Function(id As Long?, flag As Func(Of PR_PayType, Boolean?)) id.HasValue AndAlso flags.ContainsKey(id.Value) AndAlso flag(flags(id.Value)).GetValueOrDefault
+
+                For Each employee In lines.GroupBy(Function(l) l.IdEmployee)
+                    Dim decSSTotal As Decimal = 0
+                    Dim decEmployerSSTotal As Decimal = 0
+                    Dim decMedTotal As Decimal = 0
+                    For Each check In employee.GroupBy(Function(l) New With {Key l.PostID, Key l.CheckDate}).OrderBy(Function(c) c.Key.CheckDate)
+                        Dim decSS As Decimal = check.Where(Function(l) subject(l.IdDescription, Function(t) t.FICA)).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                        Dim decMed As Decimal = check.Where(Function(l) subject(l.IdDescription, Function(t) t.MED)).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                        Dim decEmployerSS As Decimal = check.Where(Function(l) subject(l.IdDescription, Function(t) t.EFICA)).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                        Dim decEmployerMed As Decimal = check.Where(Function(l) subject(l.IdDescription, Function(t) t.EMED)).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+
+                        ' Social security wages stop at the year's wage base, for the employee and the
+                        ' employer each; Medicare wages above the threshold also owe the additional tax.
+                        If decSSLimit > 0 Then
+                            decSS = Math.Max(0D, Math.Min(decSS, decSSLimit - decSSTotal))
+                            decEmployerSS = Math.Max(0D, Math.Min(decEmployerSS, decSSLimit - decEmployerSSTotal))
+                        End If
+                        Dim decAddHiMed As Decimal = Math.Max(0D, decMedTotal + decMed - Math.Max(decHiMedLimit, decMedTotal))
+
+                        Dim datPaid As Date = check.Key.CheckDate.Value
+                        Dim intQuarter As Integer = (datPaid.Month - 1) \ 3 + 1
+                        If datPaid >= datFirstDay AndAlso (blnForAllYear OrElse intQuarter = g_Quarter) Then
+                            Dim intMonth As Integer = If(blnForAllYear, datPaid.Month, (datPaid.Month - 1) Mod 3 + 1)
+                            arrSSWages(intMonth, datPaid.Day) += decSS
+                            arrMedWages(intMonth, datPaid.Day) += decMed
+                            arrEmployerSSWages(intMonth, datPaid.Day) += decEmployerSS
+                            arrEmployerMedWages(intMonth, datPaid.Day) += decEmployerMed
+                            arrAddHiMedWages(intMonth, datPaid.Day) += decAddHiMed
+                        End If
+                        decSSTotal += decSS
+                        decEmployerSSTotal += decEmployerSS
+                        decMedTotal += decMed
+                    Next
+                Next
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+End Module
