@@ -619,9 +619,19 @@ Module Module_AR
 #Region "Shipping info"
 
     Friend Sub GetDepartmentList(ByRef cmbBox)
-        Dim db As New MyDatabaseContext(g_strConnectionString)
         cmbBox.DataSource = Nothing
-        cmbBox.Items.Add("")
+        cmbBox.Items.Clear()
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        db.ObjectTrackingEnabled = False
+        ' The company's departments by name; the value is the department's Id, which the
+        ' customer and location screens save as the default department.
+        Dim list =
+            (From d In db.Main_Departments
+             Order By d.DepartmentName
+             Select New With {d.Id, .Description = d.DepartmentName})
+        cmbBox.ValueMember = "Id"
+        cmbBox.DisplayMember = "Description"
+        cmbBox.DataSource = list.AsQueryable
     End Sub
 
     ''' <summary>
