@@ -85,7 +85,7 @@ Partial Class AK_TQ01C
 
         TextBox30.Text = FormatCurrency(decTax, 0)
         TextBox13.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(fromDateTime, toDateTime, strState), 2)
-        TextBox15.Text = FormatNumber(GetStateSubjestWagesForSUI(fromDateTime, toDateTime, strState, decTax, Nothing), 2)
+        TextBox15.Text = FormatNumber(GetStateTaxableWagesForSUI(fromDateTime, toDateTime, strState, decTax, Nothing), 2)
         ' Excess wages are total minus taxable, computed from the formatted texts. Decimal.Parse
         ' accepts the group separators that FormatNumber adds, so "12,345.00" round-trips under
         ' the same culture.

@@ -97,7 +97,7 @@ Friend Class AR_DWS_ARK_209B
         TextBox14.Text = GetNumberOfEmployeesSubjecttoSUIForState(New Date(QuarterStartDate.Year, QuarterStartDate.Month + 2, 1), LastDayOfFirstMonthQuarters, stateFullName, 0)
 
         TextBox15.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(QuarterStartDate, LastDayOfFirstMonthQuarters, stateFullName), 2)
-        TextBox18.Text = FormatNumber(GetStateSubjestWagesForSUI(QuarterStartDate, LastDayOfFirstMonthQuarters, stateFullName, StateTaxRate, Nothing), 2)
+        TextBox18.Text = FormatNumber(GetStateTaxableWagesForSUI(QuarterStartDate, LastDayOfFirstMonthQuarters, stateFullName, StateTaxRate, Nothing), 2)
         ' Excess wages are total minus taxable, e.g. 12,500.00 - 8,000.00 = 4,500.00. The values
         ' are parsed back from formatted text, and Decimal.Parse accepts the group separators
         ' FormatNumber wrote under the same culture.

@@ -81,7 +81,7 @@ Friend Class AZ_UC018
 
 
         TextBox18.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtmSQLStartDate, dtmSQLEndDate, StateState), 2)
-        TextBox20.Text = FormatNumber(GetStateSubjestWagesForSUI(dtmSQLStartDate, dtmSQLEndDate, StateState, dbRate, Nothing), 2)
+        TextBox20.Text = FormatNumber(GetStateTaxableWagesForSUI(dtmSQLStartDate, dtmSQLEndDate, StateState, dbRate, Nothing), 2)
         ' Excess wages are total minus subject wages. For example, 25,000.00 - 18,000.00 =
         ' 7,000.00.
         TextBox19.Text = FormatNumber(Double.Parse(TextBox18.Text) - Double.Parse(TextBox20.Text), 2)

@@ -79,7 +79,7 @@ Partial Friend Class AZ_UC018_23
         '1.
         TextBox18.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtmFThisQuarter, dTMendOfQuarter, strStateID), 2) '-SUI subject wage this quarter
         '2. 
-        TextBox20.Text = FormatNumber(GetStateSubjestWagesForSUI(dtmFThisQuarter, dTMendOfQuarter, strStateID, CDec(sngUnCoverage), Nothing), 2)
+        TextBox20.Text = FormatNumber(GetStateTaxableWagesForSUI(dtmFThisQuarter, dTMendOfQuarter, strStateID, CDec(sngUnCoverage), Nothing), 2)
         ' These boxes hold FormatNumber text with group separators. Double.Parse reads that back
         ' under the same culture.
         TextBox19.Text = FormatNumber(Double.Parse(TextBox18.Text) - Double.Parse(TextBox20.Text), 2) '-Taxable excess wages paid

@@ -87,7 +87,7 @@ Partial Class FL_RT6_RT6A_27
         ' TextBox12 is total wages less the subject wages as shown in TextBox13, i.e. after
         ' rounding to cents, not the raw return value.
         TextBox11.Text = FormatNumber(curtemp, 2)
-        TextBox13.Text = FormatNumber(GetStateSubjestWagesForSUI(dteTempDate, dteTempToDate, strTempState, curSUIBasePercent, Nothing), 2)
+        TextBox13.Text = FormatNumber(GetStateTaxableWagesForSUI(dteTempDate, dteTempToDate, strTempState, curSUIBasePercent, Nothing), 2)
         TextBox12.Text = FormatNumber(curtemp - ConvertCurrentToDouble(TextBox13.Text), 2)
         ' Tax due is subject wages times the rate in TextBox4, e.g. 7,000.00 × 0.0270 = 189.00. It
         ' needs RetrieveStateTaxesInformation to have run first.

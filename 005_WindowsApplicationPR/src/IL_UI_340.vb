@@ -77,7 +77,7 @@ Partial Class IL_UI_340
 
 
         TextBox6.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(datStart, datEndDate, m_strState), 2)
-        TextBox8.Text = FormatNumber(GetStateSubjestWagesForSUI(datStart, datEndDate, m_strState, dblStateMax, Nothing), 2)
+        TextBox8.Text = FormatNumber(GetStateTaxableWagesForSUI(datStart, datEndDate, m_strState, dblStateMax, Nothing), 2)
         ' Excess wages are total wages minus taxable wages. For example, 60,000.00 - 45,000.00 =
         ' 15,000.00. Both values are parsed back from the formatted text, so the boxes must hold
         ' numbers at this point.

@@ -45,7 +45,7 @@ Partial Class IN_UC_1_S
         TextBox6.Text = VQuarterEndDate.ToShortDateString
 
         Dim VTotalSubjectWagesSUIPaid As Single = GetStateTotalSubjectWagesSUIPaid(VQuarterStartDate, VQuarterEndDate, VStateID)
-        Dim VNetSubjectWagesSUIPaid As Single = GetStateSubjestWagesForSUI(VQuarterStartDate, VQuarterEndDate, VStateID, VSUIRate, Nothing)
+        Dim VNetSubjectWagesSUIPaid As Single = GetStateTaxableWagesForSUI(VQuarterStartDate, VQuarterEndDate, VStateID, VSUIRate, Nothing)
 
         TextBox7.Text = FormatNumber(VTotalSubjectWagesSUIPaid, 2)   ' total subject wages
         ' Excess wages are whatever part of total wages is not net subject wages.

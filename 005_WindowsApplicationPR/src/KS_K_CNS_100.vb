@@ -73,7 +73,7 @@ Friend Class KS_K_CNS_100
         ' below.
         Dim decSUITax As Decimal = CDec(FormatNumber(GetStateTaxesInfo(Utility.g_strState, Utility.g_Year, PR_StateTaxesType._SUI), 2))
         TextBox10.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(datQuarterStart, datQuarterEnd, strState), 2)
-        TextBox12.Text = FormatNumber(GetStateSubjestWagesForSUI(datQuarterStart, datQuarterEnd, strState, decSUILimit, Nothing), 2)
+        TextBox12.Text = FormatNumber(GetStateTaxableWagesForSUI(datQuarterStart, datQuarterEnd, strState, decSUILimit, Nothing), 2)
         ' Both operands are reparsed from the two-decimal display text, so excess and tax use
         ' rounded amounts. For example, 10,000.00 - 8,000.00 = 2,000.00, and 8,000.00 at a rate of
         ' 2.70 gives 216.00 due.

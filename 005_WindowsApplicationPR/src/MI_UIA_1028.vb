@@ -93,7 +93,7 @@ Partial Class MI_UIA_1028
         TextBox14.Text = Now.ToShortDateString
         TextBox16.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtTmpDate, dtForm_End, strState), 2)
 
-        TextBox18.Text = FormatNumber(GetStateSubjestWagesForSUI(dtTmpDate, dtForm_End, strState, decSUIRate, Nothing), 2)
+        TextBox18.Text = FormatNumber(GetStateTaxableWagesForSUI(dtTmpDate, dtForm_End, strState, decSUIRate, Nothing), 2)
 
         TextBox19.Text = FormatNumber(decDIRate, 3)
         TextBox21.Text = FormatNumber(decDEDUCT, 3)

@@ -94,7 +94,7 @@ Friend Class MODES
             dtmonth3to = dtto
             TextBox18.Text = GetNumberOfEmployeesSubjecttoSUIForState(dtmonth3, dtmonth3to, strState, 0)
             TextBox7.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtfrom, dtto, strState), 2)
-            TextBox9.Text = FormatNumber(GetStateSubjestWagesForSUI(dtfrom, dtto, strState, suiRate, Nothing), 2)
+            TextBox9.Text = FormatNumber(GetStateTaxableWagesForSUI(dtfrom, dtto, strState, suiRate, Nothing), 2)
             TextBox32.Text = FormatNumber(suiRate, 2)
             TextBox33.Text = FormatNumber(TaxRate, 3)
             ' Total wages minus subject wages.

@@ -109,7 +109,7 @@ Friend Class MT_UI_5
         TextBox13.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dumMonthStart, dumMonthEnd, dumStateName), 2)
 
         ' Get Subjest wages of state for SUI
-        TextBox15.Text = FormatNumber(GetStateSubjestWagesForSUI(dumMonthStart, dumMonthEnd, dumStateName, dumThresholdValue, Nothing), 2)
+        TextBox15.Text = FormatNumber(GetStateTaxableWagesForSUI(dumMonthStart, dumMonthEnd, dumStateName, dumThresholdValue, Nothing), 2)
 
         ' Get GE this year
         TextBox14.Text = FormatNumber(Decimal.Parse(TextBox13.Text) - Decimal.Parse(TextBox15.Text), 2)

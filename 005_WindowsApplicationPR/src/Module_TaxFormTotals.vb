@@ -1,4 +1,4 @@
-' Totals the federal returns ask of the payroll checks that no file had: written from their callers
+' Totals the tax returns ask of the payroll checks that no file had: written from their callers
 ' over the company database (checks are Main_CheckRegister rows of type 2 that are not void, their
 ' pay lines PR_PayInformation rows subject to the taxes their pay type PR_PayType marks).
 Partial Module Module_Calculation
@@ -68,5 +68,35 @@ Partial Module Module_Calculation
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The wages of the period in a state that are taxable for its unemployment tax: each employee's
+    ''' (not 1099) wages subject to the state's SUI (by the pay lines' SUI code), up to the cap per
+    ''' employee for the year (wages paid earlier in the year use it up), summed; nothing when the
+    ''' cap is 0. The same job as GetStateSubjestWagesForSUI, whose SQL reads another version's
+    ''' tables; strEmployeeID (an employee's record id) limits it to one employee.
+    ''' </summary>
+    Friend Function GetStateTaxableWagesForSUI(ByVal datQuarterFirstDay As Date, ByVal datQuarterLastDay As Date, ByVal strState As String,
+                                               Optional ByVal dblSUIMaxSubjectWages As Decimal = 0, Optional ByVal strEmployeeID As String = Nothing) As Decimal
+        Dim decTotal As Decimal = 0
+        Try
+            Using db As New MyDatabaseContext(g_strConnectionString)
+                db.ObjectTrackingEnabled = False
+                Dim flags = PayTypeFlags(db)
+                Dim lines = (From p In PayrollPayLines(db, New Date(datQuarterFirstDay.Year, 1, 1), datQuarterLastDay)
+                             Where p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> CInt(PR_EmployeeType._1099)
+                             Select p.IdDescription, p.TotalAmount, p.SUICode, p.Main_CheckRegister.CheckDate, p.Main_CheckRegister.IdEmployee).ToList
+                For Each employee In lines.Where(Function(l) IsSameState(l.SUICode, strState) AndAlso l.IdDescription.HasValue AndAlso flags.ContainsKey(l.IdDescription.Value) AndAlso
+                                                      flags(l.IdDescription.Value).SUI.GetValueOrDefault).GroupBy(Function(l) l.IdEmployee)
+                    If strEmployeeID IsNot Nothing AndAlso employee.Key.ToString <> strEmployeeID Then Continue For
+                    Dim decBefore As Decimal = employee.Where(Function(l) l.CheckDate < datQuarterFirstDay).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                    Dim decWages As Decimal = employee.Where(Function(l) l.CheckDate >= datQuarterFirstDay).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                    decTotal += Math.Max(0D, Math.Min(decWages, dblSUIMaxSubjectWages - decBefore))
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+        Return decTotal
+    End Function
 
 End Module

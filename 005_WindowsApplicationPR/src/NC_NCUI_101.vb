@@ -94,7 +94,7 @@ Class NC_NCUI_101
 
         Dim dCapSUI As Single = Convert.ToSingle(GetStateSetupInfo(g_Year, strState, 2))
         TextBox13.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dBeginningQuarter, dEndedQuarter, strState), 2)
-        TextBox15.Text = FormatNumber(GetStateSubjestWagesForSUI(dBeginningQuarter, dEndedQuarter, strState, dCapSUI, Nothing), 2)
+        TextBox15.Text = FormatNumber(GetStateTaxableWagesForSUI(dBeginningQuarter, dEndedQuarter, strState, dCapSUI, Nothing), 2)
 
         ' Works from the formatted text, so the two-decimal rounded figures are subtracted.
         ' Example: 50,000.00 - 30,000.00 = 20,000.00. Double.Parse accepts the thousands

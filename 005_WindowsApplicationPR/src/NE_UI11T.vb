@@ -80,7 +80,7 @@ Friend Class NE_UI11T
         SUI_Temp = FormatNumber(GetStateTaxesInfo(g_strState, g_Year, 1), 2)
 
         TextBox12.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(ReportDate, EndOfQuarter1, strState), 2)
-        TextBox14.Text = FormatNumber(GetStateSubjestWagesForSUI(ReportDate, EndOfQuarter1, strState, SUIRate, Nothing), 2)
+        TextBox14.Text = FormatNumber(GetStateTaxableWagesForSUI(ReportDate, EndOfQuarter1, strState, SUIRate, Nothing), 2)
         ' Both values are parsed back from the formatted text, so the difference uses the rounded
         ' figures; Decimal.Parse accepts the group separators FormatNumber adds under the same
         ' culture.

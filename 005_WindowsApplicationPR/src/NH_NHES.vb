@@ -85,7 +85,7 @@ Partial Class NH_NHES
         TextBox25.Text = FormatNumber(decSUIRate, 2)
 
         TextBox13.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dteQuarterFrom, dteQuarterTo, strState), 2)
-        TextBox15.Text = FormatNumber(GetStateSubjestWagesForSUI(dteQuarterFrom, dteQuarterTo, strState, decSUIMaxWages, Nothing), 2)
+        TextBox15.Text = FormatNumber(GetStateTaxableWagesForSUI(dteQuarterFrom, dteQuarterTo, strState, decSUIMaxWages, Nothing), 2)
         ' Excess wages are total minus taxable, parsed back from the formatted text. For example,
         ' 50,000.00 - 40,000.00 = 10,000.00.
         TextBox14.Text = FormatNumber(Decimal.Subtract(Decimal.Parse(TextBox13.Text), Decimal.Parse(TextBox15.Text)), 2)

@@ -81,7 +81,7 @@ Partial Friend Class NV_NUCS_4072
         TextBox27.Text = GetNumberOfEmployeesSubjecttoSUIForState(dtStartDate, dtEndDate, strState, 0)  'lngEmployeeNumber_4072 4072 added calculation of unique employees
         dblTemp = GetStateSetupInfo(g_Year, strState, 2) '2021-04-04
         TextBox11.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtStartDate, dtEndDate, strState), 2)
-        TextBox13.Text = FormatNumber(GetStateSubjestWagesForSUI(dtStartDate, dtEndDate, strState, dblTemp), 2) '2021-04-04
+        TextBox13.Text = FormatNumber(GetStateTaxableWagesForSUI(dtStartDate, dtEndDate, strState, dblTemp), 2) '2021-04-04
 
         ' Reads back the rounded, formatted text, so TextBox11 and TextBox13 must be filled first
         ' and all later figures work from 2-place values.

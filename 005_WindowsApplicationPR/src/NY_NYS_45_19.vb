@@ -105,7 +105,7 @@ Partial Friend Class NY_NYS_45_19
         TextBox32.Text = FormatNumber(GetStateSetupInfo(g_Year, Str_StateID, PR_STATE_Info.SetupUI), 3)
 
         TextBox12.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(StartQuarterDate, EndQuarterDate, Str_StateID), 0)
-        TextBox14.Text = FormatNumber(GetStateSubjestWagesForSUI(StartQuarterDate, EndQuarterDate, Str_StateID, dblRate, Nothing), 0)
+        TextBox14.Text = FormatNumber(GetStateTaxableWagesForSUI(StartQuarterDate, EndQuarterDate, Str_StateID, dblRate, Nothing), 0)
         ' Later lines parse the formatted text back, so every step works on rounded displayed
         ' values. Group separators such as "1,234" parse under the current culture.
         TextBox13.Text = FormatNumber(Double.Parse(TextBox12.Text) - Double.Parse(TextBox14.Text), 0)

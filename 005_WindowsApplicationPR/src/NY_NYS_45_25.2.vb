@@ -74,7 +74,7 @@ Partial Friend Class NY_NYS_45_25
         'Box 34
         TextBox12.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtpStartDate, dtpEndDate, strState), 0)
         'Box 35
-        TextBox14.Text = FormatNumber(GetStateSubjestWagesForSUI(dtpStartDate, dtpEndDate, strState, decMaximumContributionBase, Nothing), 0)
+        TextBox14.Text = FormatNumber(GetStateTaxableWagesForSUI(dtpStartDate, dtpEndDate, strState, decMaximumContributionBase, Nothing), 0)
         'Box 36
         TextBox13.Text = FormatNumber(Double.Parse(TextBox12.Text) - Double.Parse(TextBox14.Text), 0)
         'Box 37a

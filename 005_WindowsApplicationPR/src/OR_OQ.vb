@@ -133,7 +133,7 @@ Partial Class OR_OQ
         TextBox8.Text = htbAddressInfo.Item(0)
 
         dblTotalSubjectWagesSUIPaid = GetStateTotalSubjectWagesSUIPaid(hdtStartDate, hdtEndDate, strOfficialState)
-        dblSubjectWagesForSUI = GetStateSubjestWagesForSUI(hdtStartDate, hdtEndDate, strOfficialState, sngMaximumSUIContributionRate, Nothing)
+        dblSubjectWagesForSUI = GetStateTaxableWagesForSUI(hdtStartDate, hdtEndDate, strOfficialState, sngMaximumSUIContributionRate, Nothing)
         dblSUIPaid = 0D
         TextBox13.Text = FormatNumber(dblTotalSubjectWagesSUIPaid, 2)
         ' Wages above the SUI limit: total subject wages less the wages taxable for SUI.

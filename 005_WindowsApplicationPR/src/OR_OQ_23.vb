@@ -47,7 +47,7 @@ Partial Class OR_OQ_23
         Dim dblFmlWage As Double
         Dim curTax As Decimal
         dblSum = FormatNumber(GetStateTotalSubjectWagesSUIPaid(_date, _dateTo, strState), 2)
-        dblSubjectWageForSui = FormatNumber(GetStateSubjestWagesForSUI(_date, _dateTo, strState, SUTARate, Nothing), 2)
+        dblSubjectWageForSui = FormatNumber(GetStateTaxableWagesForSUI(_date, _dateTo, strState, SUTARate, Nothing), 2)
         dblSubjectWageForFml = FormatNumber(GetStateSubjestWagesForFML(_date, _dateTo, strState, FMLRate, Nothing), 2)
         dblFmlWage = FormatNumber(GetStateTotalSubjectWagesFMLPaid(_date, _dateTo, strState), 2)
         curTax = Nothing

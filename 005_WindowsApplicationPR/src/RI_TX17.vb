@@ -98,7 +98,7 @@ Friend Class RI_TX17
 
         '-- Retrieve W18
         TextBox10.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(FromDate, ToDate, state), 2)
-        TextBox11.Text = FormatNumber(GetStateSubjestWagesForSUI(FromDate, ToDate, state, SUITaxableWageCap, Nothing), 2)
+        TextBox11.Text = FormatNumber(GetStateTaxableWagesForSUI(FromDate, ToDate, state, SUITaxableWageCap, Nothing), 2)
         ' Amounts are computed from the displayed wage text, which is already rounded, so the
         ' printed figures agree. Example: 10,000.00 at 1.23 gives 123.00.
         TextBox14.Text = FormatNumber(((Decimal.Parse(TextBox11.Text) * SUIRate1) / 100), 2)
@@ -108,7 +108,7 @@ Friend Class RI_TX17
 
         ' RateAfterDecimal is passed where the wage cap goes, so this line's wages are limited by
         ' that setting, which TextBox32 also shows as a currency.
-        TextBox18.Text = FormatNumber(GetStateSubjestWagesForSUI(FromDate, ToDate, state, RateAfterDecimal, Nothing), 2)
+        TextBox18.Text = FormatNumber(GetStateTaxableWagesForSUI(FromDate, ToDate, state, RateAfterDecimal, Nothing), 2)
         TextBox16.Text = FormatNumber(((Decimal.Parse(TextBox18.Text) * SUIRate4) / 100), 2)
         ' The total is the sum of the three rounded amounts as displayed.
         TextBox17.Text = FormatNumber(Decimal.Parse(TextBox14.Text) + Decimal.Parse(TextBox15.Text) + Decimal.Parse(TextBox16.Text), 2)

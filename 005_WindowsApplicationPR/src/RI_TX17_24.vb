@@ -119,7 +119,7 @@ Partial Friend Class RI_TX17_24
 
 
         '6 - Subject Wages Paid for Current Quarter
-        TextBox11.Text = FormatNumber(GetStateSubjestWagesForSUI(StartDate, EndDate, curState, dblStateSetupInfo, Nothing), 2)
+        TextBox11.Text = FormatNumber(GetStateTaxableWagesForSUI(StartDate, EndDate, curState, dblStateSetupInfo, Nothing), 2)
 
         ' Parses the formatted text back, so the tax uses the wages as shown. Example: 10,000.00
         ' at 1.23 gives 123.00.
@@ -130,7 +130,7 @@ Partial Friend Class RI_TX17_24
         TextBox15.Text = FormatNumber((Decimal.Parse(TextBox11.Text) * R2) / 100, 2)
 
         '7 - Excess Wages due last quarter Previously paid
-        TextBox18.Text = FormatNumber(GetStateSubjestWagesForSUI(StartDate, EndDate, curState, dblExpenseReductionMaxWage, Nothing), 2)
+        TextBox18.Text = FormatNumber(GetStateTaxableWagesForSUI(StartDate, EndDate, curState, dblExpenseReductionMaxWage, Nothing), 2)
 
         TextBox16.Text = FormatNumber((Decimal.Parse(TextBox18.Text) * R3) / 100, 2)
 

@@ -111,13 +111,13 @@ Partial Class RI_TX17_25
 
         TextBox10.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtmStart, dtmEnd, strState), 2)
 
-        TextBox11.Text = FormatNumber(GetStateSubjestWagesForSUI(dtmStart, dtmEnd, strState, decEmployerMaximumWage, Nothing), 2)
+        TextBox11.Text = FormatNumber(GetStateTaxableWagesForSUI(dtmStart, dtmEnd, strState, decEmployerMaximumWage, Nothing), 2)
         ' Each amount is computed from the text already shown in TextBox11 or TextBox18, so those
         ' boxes must be filled first. For example, 10,000.00 x 1.20 / 100 = 120.00.
         TextBox14.Text = FormatNumber((Decimal.Parse(TextBox11.Text) * decUIRate) / 100, 2)
         TextBox19.Text = TextBox11.Text
         TextBox15.Text = FormatNumber((Decimal.Parse(TextBox11.Text) * decEmployerTaxRate) / 100, 2)
-        TextBox18.Text = FormatNumber(GetStateSubjestWagesForSUI(dtmStart, dtmEnd, strState, decEmployeeMaximumWage, Nothing), 2)
+        TextBox18.Text = FormatNumber(GetStateTaxableWagesForSUI(dtmStart, dtmEnd, strState, decEmployeeMaximumWage, Nothing), 2)
         TextBox16.Text = FormatNumber((Decimal.Parse(TextBox18.Text) * decEmployeeTaxRate) / 100, 2)
 
         ' The total adds the three rounded, displayed amounts, so it always equals the sum of the

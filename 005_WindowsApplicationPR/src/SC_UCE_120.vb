@@ -105,7 +105,7 @@ Class SC_UCE_120
 
         TextBox10.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(iStartDateOfQuarter, iEndDateOfQuarter, StateID), 2)
 
-        TextBox12.Text = FormatNumber(GetStateSubjestWagesForSUI(iStartDateOfQuarter, iEndDateOfQuarter, StateID, iSUIRate, Nothing), 2) 'Total Taxable Wages
+        TextBox12.Text = FormatNumber(GetStateTaxableWagesForSUI(iStartDateOfQuarter, iEndDateOfQuarter, StateID, iSUIRate, Nothing), 2) 'Total Taxable Wages
 
         ' The rates are treated as percentages and shown to 6 decimals, so 0.06 becomes 0.000600.
         TextBox32.Text = FormatNumber(EEResWases / 100, 6)

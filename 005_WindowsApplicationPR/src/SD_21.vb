@@ -88,7 +88,7 @@ Class SD_21
         TextBox3.Text = FormatNumber(mTax, 2)
         TextBox25.Text = FormatNumber(InterestonDelinquentTax, 2)
         TextBox13.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(mStartDate, mEndDate, mState), 2)
-        TextBox15.Text = FormatNumber(GetStateSubjestWagesForSUI(mStartDate, mEndDate, mState, NumEmployer, Nothing), 2)
+        TextBox15.Text = FormatNumber(GetStateTaxableWagesForSUI(mStartDate, mEndDate, mState, NumEmployer, Nothing), 2)
         ' Derived figures are parsed back from the rounded display text. This way the printed sums
         ' agree to the cent with the printed parts.
         TextBox14.Text = FormatNumber(Decimal.Parse(TextBox13.Text) - Decimal.Parse(TextBox15.Text), 2)

@@ -66,7 +66,7 @@ Friend Class UT_33H
         '-- TEXT BOX
         TextBox35.Text = FormatNumber(curTaxRate, 2)
         TextBox4.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(dtm1stMonth, dtme, strState), 2)
-        TextBox6.Text = FormatNumber(GetStateSubjestWagesForSUI(dtm1stMonth, dtme, strState, curTaxRate, Nothing), 2)
+        TextBox6.Text = FormatNumber(GetStateTaxableWagesForSUI(dtm1stMonth, dtme, strState, curTaxRate, Nothing), 2)
 
         ' The amounts are parsed back from their formatted text, so TextBox4 and TextBox6 must
         ' stay in a format Decimal.Parse accepts.

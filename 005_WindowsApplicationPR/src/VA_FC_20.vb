@@ -72,7 +72,7 @@ Friend Class VA_FC_20
         TextBox22.Text = FormatNumber(dblStateSUIrate / 100, 4)
         TextBox13.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(QuarterFirstDay, QuarterLastDay, _State), 2)
 
-        TextBox15.Text = FormatNumber(GetStateSubjestWagesForSUI(QuarterFirstDay, QuarterLastDay, _State, dblStateTaxCapPerEmp, Nothing), 2)
+        TextBox15.Text = FormatNumber(GetStateTaxableWagesForSUI(QuarterFirstDay, QuarterLastDay, _State, dblStateTaxCapPerEmp, Nothing), 2)
         ' Excess wages are total minus taxable, read back from the formatted boxes, so TextBox13
         ' and TextBox15 must be filled first. Example: 12,500.00 - 8,000.00 = 4,500.00.
         TextBox14.Text = FormatNumber(Decimal.Parse(TextBox13.Text) - Decimal.Parse(TextBox15.Text), 2)

@@ -94,7 +94,7 @@ Friend Class WI_UC101
         Dim _decWagesLimit As Decimal = GetStateSetupInfo(g_Year, _strStateName, 2)
         Dim _decSUIRate As Decimal = FormatNumber(GetStateTaxesInfo(g_strState, g_Year, 1), 2)           'SUI税率 
         TextBox13.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(_dtmBeginDate, _dtmEndDate, _strStateName), 2)
-        TextBox15.Text = FormatNumber(GetStateSubjestWagesForSUI(_dtmBeginDate, _dtmEndDate, _strStateName, _decWagesLimit, Nothing), 2)
+        TextBox15.Text = FormatNumber(GetStateTaxableWagesForSUI(_dtmBeginDate, _dtmEndDate, _strStateName, _decWagesLimit, Nothing), 2)
         ' The excess is computed from the two formatted texts. The arithmetic therefore uses the
         ' 2-decimal displayed values, which Decimal.Parse reads including thousands separators.
         TextBox14.Text = FormatNumber(Decimal.Subtract(Decimal.Parse(TextBox13.Text), Decimal.Parse(TextBox15.Text)), 2)
