@@ -202,13 +202,13 @@ Partial Class PR_941_21
                                 curMonth1TaxableSocialSecurityWages = curMonth1TaxableSocialSecurityWages + curSSWages + curMedicareAddWages
                                 ' The day cell and the month total both receive the same sum, so
                                 ' the cells of a month add up to its total.
-                                Month_1(J).Value = Format(curSSWages + curMedicareAddWages, "0.00")
+                                Month_1(J).Text = Format(curSSWages + curMedicareAddWages, "0.00")
                             Case 2
                                 curMonth2TaxableSocialSecurityWages = curMonth2TaxableSocialSecurityWages + curSSWages + curMedicareAddWages
-                                Month_2(J).Value = Format(curSSWages + curMedicareAddWages, "0.00")
+                                Month_2(J).Text = Format(curSSWages + curMedicareAddWages, "0.00")
                             Case 3
                                 curMonth3TaxableSocialSecurityWages = curMonth3TaxableSocialSecurityWages + curSSWages + curMedicareAddWages
-                                Month_3(J).Value = Format(curSSWages + curMedicareAddWages, "0.00")
+                                Month_3(J).Text = Format(curSSWages + curMedicareAddWages, "0.00")
                         End Select
 
                     End If

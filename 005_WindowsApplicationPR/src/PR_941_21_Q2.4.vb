@@ -62,15 +62,15 @@ Partial Class PR_941_21_Q2
                         Case 1
                             G += LaborWK_First + dblFederalWT_First
 
-                            Month_1.Item(j).Value = FormatNumber(LaborWK_First + dblFederalWT_First, 2)
+                            Month_1.Item(j).Text = FormatNumber(LaborWK_First + dblFederalWT_First, 2)
                         Case 2
                             decI += LaborWK_First + dblFederalWT_First
 
-                            Month_2.Item(j).Value = FormatNumber(LaborWK_First + dblFederalWT_First, 2)
+                            Month_2.Item(j).Text = FormatNumber(LaborWK_First + dblFederalWT_First, 2)
                         Case 3
                             Q += LaborWK_First + dblFederalWT_First
 
-                            Month_3.Item(j).Value = FormatNumber(LaborWK_First + dblFederalWT_First, 2)
+                            Month_3.Item(j).Text = FormatNumber(LaborWK_First + dblFederalWT_First, 2)
                     End Select
                 Next j
             Next i

@@ -120,13 +120,13 @@ Partial Class PR_941_22
                                 dltTotalMonth1 += SSDue + MDCDue
                                 ' Month_1 is a Collection, so intCheck is read as a 1-based index
                                 ' and that day's item must already exist.
-                                Month_1(intCheck).TaxLiability = FormatNumber(SSDue + MDCDue, 2)
+                                Month_1(intCheck).Text = FormatNumber(SSDue + MDCDue, 2)
                             Case 2
                                 dltTotalMonth2 += SSDue + MDCDue
-                                Month_2(intCheck).TaxLiability = FormatNumber(SSDue + MDCDue, 2)
+                                Month_2(intCheck).Text = FormatNumber(SSDue + MDCDue, 2)
                             Case 3
                                 dltTotalMonth3 += SSDue + MDCDue
-                                Month_3(intCheck).TaxLiability = FormatNumber(SSDue + MDCDue, 2)
+                                Month_3(intCheck).Text = FormatNumber(SSDue + MDCDue, 2)
                         End Select
                     End If
                 Next

@@ -64,13 +64,13 @@ Partial Class PR_941_23
                                 dblMonth1 += dblMonth
                                 ' Collection items are 1-based, so the day number is used directly
                                 ' as the index.
-                                Month_1.Item(intRowNumber).Value = FormatNumber(dblMonth, 2)
+                                Month_1.Item(intRowNumber).Text = FormatNumber(dblMonth, 2)
                             Case 2
                                 dblMonth2 += dblMonth
-                                Month_2.Item(intRowNumber).Value = FormatNumber(dblMonth, 2)
+                                Month_2.Item(intRowNumber).Text = FormatNumber(dblMonth, 2)
                             Case 3
                                 dblMonth3 += dblMonth
-                                Month_3.Item(intRowNumber).Value = FormatNumber(dblMonth, 2)
+                                Month_3.Item(intRowNumber).Text = FormatNumber(dblMonth, 2)
                         End Select
                     End If
                 Next

@@ -84,15 +84,15 @@ Partial Class PR_941_24
                             Case 1
                                 '--- Month 1
                                 dblPriorAmount = dblPriorAmount + dblTaxAmount
-                                Month_1.Item(m_i1stDayOfPayrollMonth).subitem = FormatNumber(dblTaxAmount, 2)
+                                Month_1.Item(m_i1stDayOfPayrollMonth).Text = FormatNumber(dblTaxAmount, 2)
                             Case 2
                                 '--- Month 2
                                 dblCurrentAmount = dblCurrentAmount + dblTaxAmount
-                                Month_2.Item(m_i1stDayOfPayrollMonth).subitem = FormatNumber(dblTaxAmount, 2)
+                                Month_2.Item(m_i1stDayOfPayrollMonth).Text = FormatNumber(dblTaxAmount, 2)
                             Case 3
                                 '--- Month 3
                                 dblTotalPayrollTax = dblTotalPayrollTax + dblTaxAmount
-                                Month_3.Item(m_i1stDayOfPayrollMonth).subitem = FormatNumber(dblTaxAmount, 2)
+                                Month_3.Item(m_i1stDayOfPayrollMonth).Text = FormatNumber(dblTaxAmount, 2)
 
                         End Select
                     End If

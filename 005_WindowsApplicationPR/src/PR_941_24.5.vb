@@ -291,13 +291,13 @@ Partial Class PR_941_24
             For intMonth As Integer = 1 To Month_1.Count Step 1
                 ' An item whose ToString is empty is skipped. An item that is Nothing throws here
                 ' before Len is reached.
-                If (Len(Month_1.Item(intMonth).ToString()) > 0) Then
+                If (Len(Month_1.Item(intMonth).Text()) > 0) Then
                     .WriteStartElement("Qt2_JanMonthNumber") ' <Qt2_JanMonthNumber>
                     .WriteAttributeString("name", intMonth.ToString())
                     .WriteStartElement("Qt2_JanMonthNumber") ' <Qt2_JanMonthNumber>
                     ' Number is reached by late binding, so an item without a Number member fails
                     ' only at run time, with the file half written.
-                    .WriteString(CStr(Month_1.Item(intMonth).Number))
+                    .WriteString(CStr(Month_1.Item(intMonth).Text))
                     .WriteEndElement() ' </Qt2_JanMonthNumber>
                     .WriteEndElement() ' </Qt2_JanMonthNumber>
                 End If
@@ -307,11 +307,11 @@ Partial Class PR_941_24
             .WriteStartElement("Qt2_FebMonthNumber") ' <Qt2_FebMonthNumber>
             ' Same layout and skipping rule as January, using Month_2.
             For intMonth As Integer = 1 To Month_2.Count Step 1
-                If (Len(Month_2.Item(intMonth).ToString()) > 0) Then
+                If (Len(Month_2.Item(intMonth).Text()) > 0) Then
                     .WriteStartElement("Qt2_FebMonthNumber") ' <Qt2_FebMonthNumber>
                     .WriteAttributeString("name", intMonth.ToString())
                     .WriteStartElement("Qt2_FebMonthNumber") ' <Qt2_FebMonthNumber>
-                    .WriteString(CStr(Month_2.Item(intMonth).Number))
+                    .WriteString(CStr(Month_2.Item(intMonth).Text))
                     .WriteEndElement() ' </Qt2_FebMonthNumber>
                     .WriteEndElement() ' </Qt2_FebMonthNumber>
                 End If
@@ -321,11 +321,11 @@ Partial Class PR_941_24
             .WriteStartElement("Qt2_MarMonthNumber") ' <Qt2_MarMonthNumber>
             ' Same layout and skipping rule as January, using Month_3.
             For intMonth As Integer = 1 To Month_3.Count Step 1
-                If (Len(Month_3.Item(intMonth).ToString()) > 0) Then
+                If (Len(Month_3.Item(intMonth).Text()) > 0) Then
                     .WriteStartElement("Qt2_MarMonthNumber") ' <Qt2_MarMonthNumber>
                     .WriteAttributeString("name", intMonth.ToString())
                     .WriteStartElement("Qt2_MarMonthNumber") ' <Qt2_MarMonthNumber>
-                    .WriteString(CStr(Month_3.Item(intMonth).Number))
+                    .WriteString(CStr(Month_3.Item(intMonth).Text))
                     .WriteEndElement() ' </Qt2_MarMonthNumber>
                     .WriteEndElement() ' </Qt2_MarMonthNumber>
                 End If

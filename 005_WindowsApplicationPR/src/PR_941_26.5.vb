@@ -281,11 +281,11 @@ Partial Friend Class PR_941_26
             For i = 1 To Month_1.Count
                 ' The value member is read late-bound, so every item must expose it or this line
                 ' throws at run time. The same holds for the second and third month loops.
-                If Len(Month_1.Item(i).value) > 0 Then
+                If Len(Month_1.Item(i).Text) > 0 Then
                     .WriteStartElement("Value")
                     .WriteAttributeString("id", i.ToString())
                     .WriteStartElement("X")
-                    .WriteString(Month_1.Item(i).value)
+                    .WriteString(Month_1.Item(i).Text)
                     .WriteEndElement()
                     .WriteEndElement()
                 End If
@@ -294,11 +294,11 @@ Partial Friend Class PR_941_26
 
             .WriteStartElement("Second_Month")
             For j = 1 To Month_2.Count
-                If Len(Month_2.Item(j).value) > 0 Then
+                If Len(Month_2.Item(j).Text) > 0 Then
                     .WriteStartElement("Value")
                     .WriteAttributeString("id", j.ToString())
                     .WriteStartElement("X")
-                    .WriteString(Month_2.Item(j).value)
+                    .WriteString(Month_2.Item(j).Text)
                     .WriteEndElement()
                     .WriteEndElement()
                 End If
@@ -308,11 +308,11 @@ Partial Friend Class PR_941_26
 
             .WriteStartElement("Third_Month")
             For k = 1 To Month_3.Count
-                If Len(Month_3.Item(k).value) > 0 Then
+                If Len(Month_3.Item(k).Text) > 0 Then
                     .WriteStartElement("Value")
                     .WriteAttributeString("id", k.ToString())
                     .WriteStartElement("X")
-                    .WriteString(Month_3.Item(k).value)
+                    .WriteString(Month_3.Item(k).Text)
                     .WriteEndElement()
                     .WriteEndElement()
                 End If

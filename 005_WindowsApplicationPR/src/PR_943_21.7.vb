@@ -158,39 +158,39 @@ Partial Class PR_943_21
             ' Entries 1 to 15 fill the left column at X 10 and later ones the right column at X
             ' 104, on row j - 15. For example, j = 1 and j = 16 both land at Y 149.
             For j = 1 To Month_1.Count
-                If Val(Month_1(j).ווםה_1) > 0 Then
+                If Val(Month_1(j).Text) > 0 Then
                     If j < 16 Then
                         ' Collection indices start at 1, so the first row sits one step below
                         ' PosY: 137 + 12 = 149.
                         rct.Y = MyPosY + PosY + (12 * j) : rct.X = MyPosX + 10
-                        C1PdfDocument1.DrawString(Month_1(j).ימנה_1, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_1(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     Else
                         ' Fifteen rows per column give room for 30 entries. j = 30 lands at 317,
                         ' and j = 31 would reach 329, next to the total row at 341.
                         rct.Y = MyPosY + PosY + (12 * (j - 15)) : rct.X = MyPosX + 104
-                        C1PdfDocument1.DrawString(Month_1(j).ימנה_1, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_1(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     End If
                 End If
             Next
             For j = 1 To Month_2.Count
-                If Val(Month_2(j).ווםה_2) > 0 Then
+                If Val(Month_2(j).Text) > 0 Then
                     If j < 16 Then
                         rct.Y = MyPosY + PosY + (12 * j) : rct.X = MyPosX + 190
-                        C1PdfDocument1.DrawString(Month_2(j).ימנה_2, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_2(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     Else
                         rct.Y = MyPosY + PosY + (12 * (j - 15)) : rct.X = MyPosX + 283
-                        C1PdfDocument1.DrawString(Month_2(j).ימנה_2, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_2(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     End If
                 End If
             Next
             For j = 1 To Month_3.Count
-                If Val(Month_3(j).ווםה_3) > 0 Then
+                If Val(Month_3(j).Text) > 0 Then
                     If j < 16 Then
                         rct.Y = MyPosY + PosY + (12 * j) : rct.X = MyPosX + 372
-                        C1PdfDocument1.DrawString(Month_3(j).ימנה_3, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_3(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     Else
                         rct.Y = MyPosY + PosY + (12 * (j - 15)) : rct.X = MyPosX + 468
-                        C1PdfDocument1.DrawString(Month_3(j).ימנה_3, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_3(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     End If
                 End If
             Next
@@ -198,56 +198,56 @@ Partial Class PR_943_21
             ' TotalMounths_2 items 1 to 3 belong to months 1 to 3.
             rct.Y = MyPosY + PosY + 68 * 3 : rct.X = MyPosX + 104
             ' Removes every comma, so "1,234.50" prints as "1234.50".
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(1).ימנה, ",", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(1).Text, ",", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
             rct.X = MyPosX + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(2).ימנה, ",", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(2).Text, ",", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
             rct.X = MyPosX + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(3).ימנה, ",", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(3).Text, ",", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
 
             ' The second block of three months repeats the same layout 227 points lower, with its
             ' totals at 364 + 204 = 568.
             PosY = 364
             For j = 1 To Month_4.Count
-                If Val(Month_4(j).ווםה_4) > 0 Then
+                If Val(Month_4(j).Text) > 0 Then
                     If j < 16 Then
                         rct.Y = MyPosY + PosY + (12 * j) : rct.X = MyPosX + 10
-                        C1PdfDocument1.DrawString(Month_4(j).ימנה_4, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_4(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     Else
                         rct.Y = MyPosY + PosY + (12 * (j - 15)) : rct.X = MyPosX + 104
-                        C1PdfDocument1.DrawString(Month_4(j).ימנה_4, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_4(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     End If
                 End If
             Next
             For j = 1 To Month_5.Count
-                If Val(Month_5(j).ווםה_5) > 0 Then
+                If Val(Month_5(j).Text) > 0 Then
                     If j < 16 Then
                         rct.Y = MyPosY + PosY + (12 * j) : rct.X = MyPosX + 190
-                        C1PdfDocument1.DrawString(Month_5(j).ימנה_5, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_5(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     Else
                         rct.Y = MyPosY + PosY + (12 * (j - 15)) : rct.X = MyPosX + 283
-                        C1PdfDocument1.DrawString(Month_5(j).ימנה_5, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_5(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     End If
                 End If
             Next
             For j = 1 To Month_6.Count
-                If Val(Month_6(j).ווםה_6) > 0 Then
+                If Val(Month_6(j).Text) > 0 Then
                     If j < 16 Then
                         rct.Y = MyPosY + PosY + (12 * j) : rct.X = MyPosX + 372
-                        C1PdfDocument1.DrawString(Month_6(j).ימנה_6, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_6(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     Else
                         rct.Y = MyPosY + PosY + (12 * (j - 15)) : rct.X = MyPosX + 468
-                        C1PdfDocument1.DrawString(Month_6(j).ימנה_6, MyDrawFont2, Brushes.Black, rct, stringFormat)
+                        C1PdfDocument1.DrawString(Month_6(j).Text, MyDrawFont2, Brushes.Black, rct, stringFormat)
                     End If
                 End If
             Next
             rct.Y = MyPosY + PosY + 68 * 3 : rct.X = MyPosX + 104
             ' Removes every ".00" but keeps commas, so "1,200.00" prints as "1,200". Items 4 to 6
             ' belong to months 4 to 6, so TotalMounths_2 needs at least six entries.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(4).ימנה, ".00", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(4).Text, ".00", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
             rct.X = MyPosX + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(5).ימנה, ".00", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(5).Text, ".00", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
             rct.X = MyPosX + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).ימנה, ".00", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Text, ".00", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
 
         Catch ex As Exception
         End Try

@@ -61,48 +61,48 @@ Partial Friend Class PR_943_21
                 ' Item i is taken as day i of the month, counting from 1. A day is marked only
                 ' when Val of month_wrk is above zero, and Val returns 0 for text that does not
                 ' start with a number.
-                If Val(Month_7.Item(i).month_wrk) > 0 Then
+                If Val(Month_7.Item(i).Text) > 0 Then
 
                     If i < 16 Then
                         rect.Y = y_pos + z + (12 * i)
                         rect.X = x_pos + 10
-                        C1PdfDocument1.DrawString(Month_7.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_7.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     Else
                         rect.Y = y_pos + z + (12 * (i - 15))
                         rect.X = x_pos + 104
-                        C1PdfDocument1.DrawString(Month_7.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_7.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     End If
                 End If
             Next
 
             For i = 1 To Month_8.Count
 
-                If Val(Month_8.Item(i).month_wrk) > 0 Then
+                If Val(Month_8.Item(i).Text) > 0 Then
 
                     If i < 16 Then
                         rect.Y = y_pos + z + (12 * i)
                         rect.X = x_pos + 190
-                        C1PdfDocument1.DrawString(Month_8.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_8.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     Else
                         rect.Y = y_pos + z + (12 * (i - 15))
                         rect.X = x_pos + 283
-                        C1PdfDocument1.DrawString(Month_8.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_8.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     End If
                 End If
             Next
 
             For i = 1 To Month_9.Count
 
-                If Val(Month_9.Item(i).month_wrk) > 0 Then
+                If Val(Month_9.Item(i).Text) > 0 Then
 
                     If i < 16 Then
                         rect.Y = y_pos + z + (12 * i)
                         rect.X = x_pos + 372
-                        C1PdfDocument1.DrawString(Month_9.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_9.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     Else
                         rect.Y = y_pos + z + (12 * (i - 15))
                         rect.X = x_pos + 468
-                        C1PdfDocument1.DrawString(Month_9.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_9.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     End If
                 End If
             Next
@@ -114,11 +114,11 @@ Partial Friend Class PR_943_21
             rect.X = x_pos + 104
             ' TotalMounths_2 is indexed by month number, so it must hold at least 12 items.
             ' Slashes are removed before drawing.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(7).nexat, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(7).Text, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
             rect.X = x_pos + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(8).nexat, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(8).Text, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
             rect.X = x_pos + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(9).nexat, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(9).Text, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
 
 
             '''''''''' Δεξιά πλευρά 
@@ -127,59 +127,59 @@ Partial Friend Class PR_943_21
             ' Months 10 to 12 reuse the X positions of months 7 to 9, shifted down by the new z.
             For i = 1 To Month_10.Count
 
-                If Val(Month_10.Item(i).month_wrk) > 0 Then
+                If Val(Month_10.Item(i).Text) > 0 Then
 
                     If i < 16 Then
                         rect.Y = y_pos + z + (12 * i)
                         rect.X = x_pos + 10
-                        C1PdfDocument1.DrawString(Month_10.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_10.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     Else
                         rect.Y = y_pos + z + (12 * (i - 15))
                         rect.X = x_pos + 104
-                        C1PdfDocument1.DrawString(Month_10.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_10.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     End If
                 End If
             Next
 
             For i = 1 To Month_11.Count
 
-                If Val(Month_11.Item(i).month_wrk) > 0 Then
+                If Val(Month_11.Item(i).Text) > 0 Then
 
                     If i < 16 Then
                         rect.Y = y_pos + z + (12 * i)
                         rect.X = x_pos + 190
-                        C1PdfDocument1.DrawString(Month_11.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_11.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     Else
                         rect.Y = y_pos + z + (12 * (i - 15))
                         rect.X = x_pos + 283
-                        C1PdfDocument1.DrawString(Month_11.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_11.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     End If
                 End If
             Next
 
             For i = 1 To Month_12.Count
 
-                If Val(Month_12.Item(i).month_wrk) > 0 Then
+                If Val(Month_12.Item(i).Text) > 0 Then
 
                     If i < 16 Then
                         rect.Y = y_pos + z + (12 * i)
                         rect.X = x_pos + 372
-                        C1PdfDocument1.DrawString(Month_12.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_12.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     Else
                         rect.Y = y_pos + z + (12 * (i - 15))
                         rect.X = x_pos + 468
-                        C1PdfDocument1.DrawString(Month_12.Item(i).month_name, my_font_Bold_Title, Brushes.Black, rect, fmt)
+                        C1PdfDocument1.DrawString(Month_12.Item(i).Text, my_font_Bold_Title, Brushes.Black, rect, fmt)
                     End If
                 End If
             Next
 
             rect.Y = y_pos + z + 204
             rect.X = x_pos + 104
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(10).nexat, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(10).Text, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
             rect.X = x_pos + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(11).nexat, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(11).Text, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
             rect.X = x_pos + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(12).nexat, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(12).Text, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
 
 
             rect.X = x_pos + 372

@@ -204,50 +204,50 @@ Partial Class PR_943_22
                 ' Only entries whose Item2 reads as a number above zero are printed. Val returns 0
                 ' for text without a leading number, so such entries are skipped, yet their rows
                 ' stay empty because Y follows the index.
-                If Val(Month_1(i).Item2) > 0 Then
+                If Val(Month_1(i).Text) > 0 Then
                     If i < 16 Then
                         PrintRect.Y = PrintY + ptzh + (12 * i)
                         PrintRect.X = PrintX + 10
 
-                        C1PdfDocument1.DrawString(Month_1(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_1(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
 
                     Else
                         PrintRect.Y = PrintY + ptzh + (12 * (i - 15))
                         PrintRect.X = PrintX + 104
 
-                        C1PdfDocument1.DrawString(Month_1(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_1(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     End If
                 End If
             Next i
 
             For i As Integer = 1 To Month_2.Count
-                If Val(Month_2(i).Item2) > 0 Then
+                If Val(Month_2(i).Text) > 0 Then
                     If i < 16 Then
                         PrintRect.Y = PrintY + ptzh + (12 * i)
                         PrintRect.X = PrintX + 190
 
-                        C1PdfDocument1.DrawString(Month_2(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_2(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     Else
                         PrintRect.Y = PrintY + ptzh + (12 * (i - 15))
                         PrintRect.X = PrintX + 283
 
-                        C1PdfDocument1.DrawString(Month_2(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_2(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     End If
                 End If
             Next i
 
             For i As Integer = 1 To Month_3.Count
-                If Val(Month_3(i).Item2) > 0 Then
+                If Val(Month_3(i).Text) > 0 Then
                     If i < 16 Then
                         PrintRect.Y = PrintY + ptzh + (12 * i)
                         PrintRect.X = PrintX + 372
 
-                        C1PdfDocument1.DrawString(Month_3(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_3(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     Else
                         PrintRect.Y = PrintY + ptzh + (12 * (i - 15))
                         PrintRect.X = PrintX + 468
 
-                        C1PdfDocument1.DrawString(Month_3(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_3(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     End If
                 End If
             Next i
@@ -260,77 +260,77 @@ Partial Class PR_943_22
 
             ' Removing the " лв." suffix leaves only the figure in the box. TotalMounths_2 items 1
             ' to 3 belong to Month_1 to Month_3, and items 4 to 6 to Month_4 to Month_6.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(1).Item2, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(1).Text, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
 
             PrintRect.X = PrintX + 283
 
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(2).Item2, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(2).Text, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
 
             PrintRect.X = PrintX + 468
 
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(3).Item2, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(3).Text, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
 
             ' The second group of three months reuses the same column X values, moved down by 227
             ' (364 - 137), so its totals land at 568.
             ptzh = 364
 
             For i As Integer = 1 To Month_4.Count
-                If Val(Month_4(i).Item2) > 0 Then
+                If Val(Month_4(i).Text) > 0 Then
                     If i < 16 Then
                         PrintRect.Y = PrintY + ptzh + (12 * i)
                         PrintRect.X = PrintX + 10
 
-                        C1PdfDocument1.DrawString(Month_4(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_4(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     Else
                         PrintRect.Y = PrintY + ptzh + (12 * (i - 15))
                         PrintRect.X = PrintX + 104
 
-                        C1PdfDocument1.DrawString(Month_4(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_4(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     End If
                 End If
             Next i
             For i As Integer = 1 To Month_5.Count
-                If Val(Month_5(i).Item2) > 0 Then
+                If Val(Month_5(i).Text) > 0 Then
                     If i < 16 Then
                         PrintRect.Y = PrintY + ptzh + (12 * i)
                         PrintRect.X = PrintX + 190
 
-                        C1PdfDocument1.DrawString(Month_5(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_5(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     Else
                         PrintRect.Y = PrintY + ptzh + (12 * (i - 15))
                         PrintRect.X = PrintX + 283
 
-                        C1PdfDocument1.DrawString(Month_5(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_5(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     End If
                 End If
             Next i
             For i As Integer = 1 To Month_6.Count
-                If Val(Month_6(i).Item2) > 0 Then
+                If Val(Month_6(i).Text) > 0 Then
                     If i < 16 Then
                         PrintRect.Y = PrintY + ptzh + (12 * i)
                         PrintRect.X = PrintX + 372
 
-                        C1PdfDocument1.DrawString(Month_6(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_6(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     Else
                         PrintRect.Y = PrintY + ptzh + (12 * (i - 15))
                         PrintRect.X = PrintX + 468
 
-                        C1PdfDocument1.DrawString(Month_6(i).Item1, fontText, Brushes.Black, PrintRect, strFormat)
+                        C1PdfDocument1.DrawString(Month_6(i).Text, fontText, Brushes.Black, PrintRect, strFormat)
                     End If
                 End If
             Next i
             PrintRect.Y = PrintY + ptzh + 204
             PrintRect.X = PrintX + 104
 
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(4).Item2, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(4).Text, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
 
             PrintRect.X = PrintX + 283
 
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(5).Item2, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(5).Text, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
 
             PrintRect.X = PrintX + 468
 
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Item2, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Text, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
 
         Catch ex As Exception
 

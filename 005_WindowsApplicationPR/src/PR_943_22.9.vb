@@ -67,7 +67,7 @@ Partial Class PR_943_22
             For index = 1 To Month_7.Count
                 ' Val gives 0 for a blank or non-numeric date, so that entry is not drawn. Its
                 ' slot still counts, which leaves an empty row.
-                If Val(Month_7.Item(index).CheckDate) > 0 Then
+                If Val(Month_7.Item(index).Text) > 0 Then
                     ' Entries 1 to 15 print IdName in the month's left column. From entry 16,
                     ' empID goes in the right column and restarts at row 1, so entry 16 lands at Y
                     ' 53, level with entry 1.
@@ -75,11 +75,11 @@ Partial Class PR_943_22
 
                         rc.Y = y + lineCount + (12 * index)
                         rc.X = x + 10
-                        C1PdfDocument1.DrawString(Month_7.Item(index).IdName, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_7.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     Else
                         rc.Y = y + lineCount + (12 * (index - 15))
                         rc.X = x + 104
-                        C1PdfDocument1.DrawString(Month_7.Item(index).empID, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_7.Item(index).Text, myFont, Brushes.Black, rc, sf)
 
                     End If
                 End If
@@ -88,16 +88,16 @@ Partial Class PR_943_22
             '8
 
             For index = 1 To Month_8.Count
-                If Val(Month_8.Item(index).CheckDate) > 0 Then
+                If Val(Month_8.Item(index).Text) > 0 Then
                     If index < 16 Then
 
                         rc.Y = y + lineCount + (12 * index)
                         rc.X = x + 190
-                        C1PdfDocument1.DrawString(Month_8.Item(index).IdName, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_8.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     Else
                         rc.Y = y + lineCount + (12 * (index - 15))
                         rc.X = x + 283
-                        C1PdfDocument1.DrawString(Month_8.Item(index).empID, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_8.Item(index).Text, myFont, Brushes.Black, rc, sf)
 
 
                     End If
@@ -106,16 +106,16 @@ Partial Class PR_943_22
             '9
 
             For index = 1 To Month_9.Count
-                If Val(Month_9.Item(index).CheckDate) > 0 Then
+                If Val(Month_9.Item(index).Text) > 0 Then
                     If index < 16 Then
 
                         rc.Y = y + lineCount + (12 * index)
                         rc.X = x + 372
-                        C1PdfDocument1.DrawString(Month_9.Item(index).IdName, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_9.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     Else
                         rc.Y = y + lineCount + (12 * (index - 15))
                         rc.X = x + 468
-                        C1PdfDocument1.DrawString(Month_9.Item(index).empID, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_9.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     End If
                 End If
             Next
@@ -127,61 +127,61 @@ Partial Class PR_943_22
             rc.X = x + 104
             ' TotalMounths_2 is indexed by month number, so it needs at least 12 items. Replace
             ' strips the label text and leaves only the figure.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(7).empID, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(7).Text, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
 
             rc.X = x + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(8).empID, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(8).Text, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
 
             rc.X = x + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(9).empID, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(9).Text, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
 
             ' The October to December block reuses the same column X values. Its totals row falls
             ' at Y 268 + 204 = 472.
             lineCount = 268
             '10 
             For index = 1 To Month_10.Count
-                If Val(Month_10.Item(index).CheckDate) > 0 Then
+                If Val(Month_10.Item(index).Text) > 0 Then
                     If index < 16 Then
 
                         rc.Y = y + lineCount + (12 * index)
                         rc.X = x + 10
-                        C1PdfDocument1.DrawString(Month_10.Item(index).IdName, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_10.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     Else
                         rc.Y = y + lineCount + (12 * (index - 15))
                         rc.X = x + 104
-                        C1PdfDocument1.DrawString(Month_10.Item(index).empID, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_10.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     End If
                 End If
             Next
             '11
 
             For index = 1 To Month_11.Count
-                If Val(Month_11.Item(index).CheckDate) > 0 Then
+                If Val(Month_11.Item(index).Text) > 0 Then
                     If index < 16 Then
 
                         rc.Y = y + lineCount + (12 * index)
                         rc.X = x + 190
-                        C1PdfDocument1.DrawString(Month_11.Item(index).IdName, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_11.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     Else
                         rc.Y = y + lineCount + (12 * (index - 15))
                         rc.X = x + 283
-                        C1PdfDocument1.DrawString(Month_11.Item(index).empID, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_11.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     End If
                 End If
             Next
             '12
 
             For index = 1 To Month_12.Count
-                If Val(Month_12.Item(index).CheckDate) > 0 Then
+                If Val(Month_12.Item(index).Text) > 0 Then
                     If index < 16 Then
 
                         rc.Y = y + lineCount + (12 * index)
                         rc.X = x + 372
-                        C1PdfDocument1.DrawString(Month_12.Item(index).IdName, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_12.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     Else
                         rc.Y = y + lineCount + (12 * (index - 15))
                         rc.X = x + 468
-                        C1PdfDocument1.DrawString(Month_12.Item(index).empID, myFont, Brushes.Black, rc, sf)
+                        C1PdfDocument1.DrawString(Month_12.Item(index).Text, myFont, Brushes.Black, rc, sf)
                     End If
                 End If
             Next
@@ -189,13 +189,13 @@ Partial Class PR_943_22
             ' === عرض إجمالي الأشهر (10-12) ===
             rc.Y = y + lineCount + (12 * 17)
             rc.X = x + 104
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(10).empID, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(10).Text, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
             rc.X = x + 283
 
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(11).idName, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(11).Text, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
             rc.X = x + 468
 
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(12).idName, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(12).Text, "أجمالي اشهر", ""), myFont, Brushes.Black, rc, sf)
 
             ' === عرض إجمالي المجموع العام ===
             rc.X = x + 372

@@ -66,24 +66,24 @@ Partial Class PR_943_23
                     If ComboBox1.SelectedIndex = 0 Then
                         Select Case intMonth
                             ' Adds onto the cell's current value rather than replacing it.
-                            Case 1 : Month_1(intDay).TextMatrix = FormatNumber(Val(Month_1(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 2 : Month_2(intDay).TextMatrix = FormatNumber(Val(Month_2(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 3 : Month_3(intDay).TextMatrix = FormatNumber(Val(Month_3(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 4 : Month_4(intDay).TextMatrix = FormatNumber(Val(Month_4(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 5 : Month_5(intDay).TextMatrix = FormatNumber(Val(Month_5(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 6 : Month_6(intDay).TextMatrix = FormatNumber(Val(Month_6(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 7 : Month_7(intDay).TextMatrix = FormatNumber(Val(Month_7(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 8 : Month_8(intDay).TextMatrix = FormatNumber(Val(Month_8(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 9 : Month_9(intDay).TextMatrix = FormatNumber(Val(Month_9(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 10 : Month_10(intDay).TextMatrix = FormatNumber(Val(Month_10(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 11 : Month_11(intDay).TextMatrix = FormatNumber(Val(Month_11(intDay).TextMatrix) + dblSSDeposit, 2)
-                            Case 12 : Month_12(intDay).TextMatrix = FormatNumber(Val(Month_12(intDay).TextMatrix) + dblSSDeposit, 2)
+                            Case 1 : Month_1(intDay).Text = FormatNumber(Val(Month_1(intDay).Text) + dblSSDeposit, 2)
+                            Case 2 : Month_2(intDay).Text = FormatNumber(Val(Month_2(intDay).Text) + dblSSDeposit, 2)
+                            Case 3 : Month_3(intDay).Text = FormatNumber(Val(Month_3(intDay).Text) + dblSSDeposit, 2)
+                            Case 4 : Month_4(intDay).Text = FormatNumber(Val(Month_4(intDay).Text) + dblSSDeposit, 2)
+                            Case 5 : Month_5(intDay).Text = FormatNumber(Val(Month_5(intDay).Text) + dblSSDeposit, 2)
+                            Case 6 : Month_6(intDay).Text = FormatNumber(Val(Month_6(intDay).Text) + dblSSDeposit, 2)
+                            Case 7 : Month_7(intDay).Text = FormatNumber(Val(Month_7(intDay).Text) + dblSSDeposit, 2)
+                            Case 8 : Month_8(intDay).Text = FormatNumber(Val(Month_8(intDay).Text) + dblSSDeposit, 2)
+                            Case 9 : Month_9(intDay).Text = FormatNumber(Val(Month_9(intDay).Text) + dblSSDeposit, 2)
+                            Case 10 : Month_10(intDay).Text = FormatNumber(Val(Month_10(intDay).Text) + dblSSDeposit, 2)
+                            Case 11 : Month_11(intDay).Text = FormatNumber(Val(Month_11(intDay).Text) + dblSSDeposit, 2)
+                            Case 12 : Month_12(intDay).Text = FormatNumber(Val(Month_12(intDay).Text) + dblSSDeposit, 2)
                         End Select
                     End If
                 Next
 
-                If ComboBox1.SelectedIndex = 0 Then TotalMounths_1(intMonth).SetData = FormatNumber(dblTotal, 2)
-                TotalMounths_2(intMonth).SetData = FormatNumber(dblTotal, 2)
+                If ComboBox1.SelectedIndex = 0 Then TotalMounths_1(intMonth).Text = FormatNumber(dblTotal, 2)
+                TotalMounths_2(intMonth).Text = FormatNumber(dblTotal, 2)
                 ' Sums the rounded monthly figures so the yearly total matches the months shown.
                 dblAmount += FormatNumber(dblTotal, 2)
             Next

@@ -51,7 +51,7 @@ Partial Friend Class PR_943_23
             For i = 1 To Month_7.Count
                 ' Val yields 0 for blank or non-numeric text, so days without a positive amount
                 ' are left empty.
-                If Val(Month_7(i).APR) > 0 Then
+                If Val(Month_7(i).Text) > 0 Then
                     ' Within each month, entries 1 to 15 fill the left column and draw Date;
                     ' entries 16 onward restart at the top of the right column and draw Count. For
                     ' example, entry 16 lands on the same row as entry 1.
@@ -60,37 +60,37 @@ Partial Friend Class PR_943_23
                         ' 41 + 180 = 221.
                         target.Y = CSng(x + Top + (12 * i))
                         target.X = CSng(r + 10)
-                        C1PdfDocument1.DrawString(Month_7(i).Date, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_7(i).Text, new_Font, Brushes.Black, target, str)
                     Else
                         target.Y = CSng(x + Top + (12 * (i - 15)))
                         target.X = CSng(r + 104)
-                        C1PdfDocument1.DrawString(Month_7(i).Count, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_7(i).Text, new_Font, Brushes.Black, target, str)
                     End If
                 End If
             Next
             For i = 1 To Month_8.Count
-                If Val(Month_8(i).MAY) > 0 Then
+                If Val(Month_8(i).Text) > 0 Then
                     If i < 16 Then
                         target.Y = CSng(x + Top + (12 * i))
                         target.X = CSng(r + 190)
-                        C1PdfDocument1.DrawString(Month_8(i).Date, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_8(i).Text, new_Font, Brushes.Black, target, str)
                     Else
                         target.Y = CSng(x + Top + (12 * (i - 15)))
                         target.X = CSng(r + 283)
-                        C1PdfDocument1.DrawString(Month_8(i).Count, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_8(i).Text, new_Font, Brushes.Black, target, str)
                     End If
                 End If
             Next
             For i = 1 To Month_9.Count
-                If Val(Month_9(i).JUN) > 0 Then
+                If Val(Month_9(i).Text) > 0 Then
                     If i < 16 Then
                         target.Y = CSng(x + Top + (12 * i))
                         target.X = CSng(r + 372)
-                        C1PdfDocument1.DrawString(Month_9(i).Date, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_9(i).Text, new_Font, Brushes.Black, target, str)
                     Else
                         target.Y = CSng(x + Top + (12 * (i - 15)))
                         target.X = CSng(r + 468)
-                        C1PdfDocument1.DrawString(Month_9(i).Count, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_9(i).Text, new_Font, Brushes.Black, target, str)
                     End If
                 End If
             Next
@@ -99,61 +99,61 @@ Partial Friend Class PR_943_23
             target.X = CSng(r + 104)
             ' TotalMounths_2 is indexed by month number, so entries 7 to 9 hold this block's
             ' totals; the "H" is stripped before printing.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(7).APR, "H", ""), new_Font, Brushes.Black, target, str)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(7).Text, "H", ""), new_Font, Brushes.Black, target, str)
             target.X = CSng(r + 283)
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(8).MAY, "H", ""), new_Font, Brushes.Black, target, str)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(8).Text, "H", ""), new_Font, Brushes.Black, target, str)
             target.X = CSng(r + 468)
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(9).JUN, "H", ""), new_Font, Brushes.Black, target, str)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(9).Text, "H", ""), new_Font, Brushes.Black, target, str)
 
             ' The second block of three months starts 227 points lower, so its rows run from 280
             ' to 460 and its totals sit at 472.
             Top = 268
             For i = 1 To Month_10.Count
-                If Val(Month_10(i).JUL) > 0 Then
+                If Val(Month_10(i).Text) > 0 Then
                     If i < 16 Then
                         target.Y = CSng(x + Top + (12 * i))
                         target.X = CSng(r + 10)
-                        C1PdfDocument1.DrawString(Month_10(i).Date, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_10(i).Text, new_Font, Brushes.Black, target, str)
                     Else
                         target.Y = CSng(x + Top + (12 * (i - 15)))
                         target.X = CSng(r + 104)
-                        C1PdfDocument1.DrawString(Month_10(i).Count, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_10(i).Text, new_Font, Brushes.Black, target, str)
                     End If
                 End If
             Next
             For i = 1 To Month_11.Count
-                If Val(Month_11(i).AUG) > 0 Then
+                If Val(Month_11(i).Text) > 0 Then
                     If i < 16 Then
                         target.Y = CSng(x + Top + (12 * i))
                         target.X = CSng(r + 190)
-                        C1PdfDocument1.DrawString(Month_11(i).Date, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_11(i).Text, new_Font, Brushes.Black, target, str)
                     Else
                         target.Y = CSng(x + Top + (12 * (i - 15)))
                         target.X = CSng(r + 283)
-                        C1PdfDocument1.DrawString(Month_11(i).Count, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_11(i).Text, new_Font, Brushes.Black, target, str)
                     End If
                 End If
             Next
             For i = 1 To Month_12.Count
-                If Val(Month_12(i).SEP) > 0 Then
+                If Val(Month_12(i).Text) > 0 Then
                     If i < 16 Then
                         target.Y = CSng(x + Top + (12 * i))
                         target.X = CSng(r + 372)
-                        C1PdfDocument1.DrawString(Month_12(i).Date, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_12(i).Text, new_Font, Brushes.Black, target, str)
                     Else
                         target.Y = CSng(x + Top + (12 * (i - 15)))
                         target.X = CSng(r + 468)
-                        C1PdfDocument1.DrawString(Month_12(i).Count, new_Font, Brushes.Black, target, str)
+                        C1PdfDocument1.DrawString(Month_12(i).Text, new_Font, Brushes.Black, target, str)
                     End If
                 End If
             Next
             target.Y = CSng(x + Top + 204)
             target.X = CSng(r + 104)
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(10).JUL, "H", ""), new_Font, Brushes.Black, target, str)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(10).Text, "H", ""), new_Font, Brushes.Black, target, str)
             target.X = CSng(r + 283)
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(11).AUG, "H", ""), new_Font, Brushes.Black, target, str)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(11).Text, "H", ""), new_Font, Brushes.Black, target, str)
             target.X = CSng(r + 468)
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(12).SEP, "H", ""), new_Font, Brushes.Black, target, str)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(12).Text, "H", ""), new_Font, Brushes.Black, target, str)
 
             target.X = CSng(r + 372)
             ' This Y ignores Top, so the summary is placed at an absolute height of 484.

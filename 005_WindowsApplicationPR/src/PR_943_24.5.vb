@@ -73,29 +73,29 @@ Partial Class PR_943_24
                         If ComboBox1.SelectedIndex = 1 Then
                             Select Case n
                                 Case 1
-                                    Month_1(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_1(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_1(i).Text = FormatNumber(Val(Month_1(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 2
-                                    Month_2(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_2(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_2(i).Text = FormatNumber(Val(Month_2(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 3
-                                    Month_3(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_3(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_3(i).Text = FormatNumber(Val(Month_3(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 4
-                                    Month_4(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_4(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_4(i).Text = FormatNumber(Val(Month_4(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 5
-                                    Month_5(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_5(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_5(i).Text = FormatNumber(Val(Month_5(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 6
-                                    Month_6(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_6(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_6(i).Text = FormatNumber(Val(Month_6(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 7
-                                    Month_7(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_7(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_7(i).Text = FormatNumber(Val(Month_7(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 8
-                                    Month_8(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_8(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_8(i).Text = FormatNumber(Val(Month_8(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 9
-                                    Month_9(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_9(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_9(i).Text = FormatNumber(Val(Month_9(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 10
-                                    Month_10(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_10(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_10(i).Text = FormatNumber(Val(Month_10(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 11
-                                    Month_11(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_11(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_11(i).Text = FormatNumber(Val(Month_11(i).Text) + dblTaxLiabForMonth, 2)
                                 Case 12
-                                    Month_12(i).Month_tottax_wit_month_941 = FormatNumber(Val(Month_12(i).Month_tottax_wit_month_941) + dblTaxLiabForMonth, 2)
+                                    Month_12(i).Text = FormatNumber(Val(Month_12(i).Text) + dblTaxLiabForMonth, 2)
 
                             End Select
                         End If
@@ -104,8 +104,8 @@ Partial Class PR_943_24
 
                 ' Collections are 1-based, matching n. TotalMounths_2 is written whichever entry
                 ' is chosen.
-                If ComboBox1.SelectedIndex = 0 Then TotalMounths_1(n).M_total_taxes_withh = FormatNumber(dblTotalTaxForThisRead, 2)
-                TotalMounths_2(n).M_total_axes_with_h = FormatNumber(dblTotalTaxForThisRead, 2)
+                If ComboBox1.SelectedIndex = 0 Then TotalMounths_1(n).Text = FormatNumber(dblTotalTaxForThisRead, 2)
+                TotalMounths_2(n).Text = FormatNumber(dblTotalTaxForThisRead, 2)
                 ' Adds all twelve rounded monthly sums to give the year's total.
                 dblTotalAdjToTaxLiabForQtr = dblTotalAdjToTaxLiabForQtr + FormatNumber(dblTotalTaxForThisRead, 2)
             Next n

@@ -118,41 +118,41 @@ Partial Friend Class PR_943_24
             For I = 1 To Month_1.Count
                 ' Val gives 0 for empty or non-numeric text, so those rows are skipped. Their slot
                 ' stays blank because position comes from I, not from a count of printed rows.
-                If Val(Month_1(I).Total_Fare) > 0 Then
+                If Val(Month_1(I).Text) > 0 Then
                     If I < 16 Then
                         Rect_1.Y = Y + Add_Line + 12 * I
                         Rect_1.X = X + 10
-                        C1PdfDocument1.DrawString(Month_1(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_1(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     Else
                         Rect_1.Y = Y + Add_Line + 12 * (I - 15)
                         Rect_1.X = X + 104
-                        C1PdfDocument1.DrawString(Month_1(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_1(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     End If
                 End If
             Next
             For I = 1 To Month_2.Count
-                If Val(Month_2(I).Total_Fare) > 0 Then
+                If Val(Month_2(I).Text) > 0 Then
                     If I < 16 Then
                         Rect_1.Y = Y + Add_Line + 12 * I
                         Rect_1.X = X + 190
-                        C1PdfDocument1.DrawString(Month_2(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_2(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     Else
                         Rect_1.Y = Y + Add_Line + 12 * (I - 15)
                         Rect_1.X = X + 283
-                        C1PdfDocument1.DrawString(Month_2(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_2(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     End If
                 End If
             Next
             For I = 1 To Month_3.Count
-                If Val(Month_3(I).Total_Fare) > 0 Then
+                If Val(Month_3(I).Text) > 0 Then
                     If I < 16 Then
                         Rect_1.Y = Y + Add_Line + 12 * I
                         Rect_1.X = X + 372
-                        C1PdfDocument1.DrawString(Month_3(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_3(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     Else
                         Rect_1.Y = Y + Add_Line + 12 * (I - 15)
                         Rect_1.X = X + 468
-                        C1PdfDocument1.DrawString(Month_3(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_3(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     End If
                 End If
             Next
@@ -162,59 +162,59 @@ Partial Friend Class PR_943_24
             Rect_1.X = X + 104
             ' Replace is case-sensitive here, so only the exact word "Total" is stripped from the
             ' figure.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(1).Total_Fare, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(1).Text, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
             Rect_1.X = X + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(2).Total_Fare, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(2).Text, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
             Rect_1.X = X + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(3).Total_Fare, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(3).Text, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
             'page 4
             Add_Line = 364
             For I = 1 To Month_4.Count
-                If Val(Month_4(I).Total_Fare) > 0 Then
+                If Val(Month_4(I).Text) > 0 Then
                     If I < 16 Then
                         Rect_1.Y = Y + Add_Line + 12 * I
                         Rect_1.X = X + 10
-                        C1PdfDocument1.DrawString(Month_4(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_4(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     Else
                         Rect_1.Y = Y + Add_Line + 12 * (I - 15)
                         Rect_1.X = X + 104
-                        C1PdfDocument1.DrawString(Month_4(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_4(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     End If
                 End If
             Next
             For I = 1 To Month_5.Count
-                If Val(Month_5(I).Total_Fare) > 0 Then
+                If Val(Month_5(I).Text) > 0 Then
                     If I < 16 Then
                         Rect_1.Y = Y + Add_Line + 12 * I
                         Rect_1.X = X + 190
-                        C1PdfDocument1.DrawString(Month_5(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_5(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     Else
                         Rect_1.Y = Y + Add_Line + 12 * (I - 15)
                         Rect_1.X = X + 283
-                        C1PdfDocument1.DrawString(Month_5(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_5(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     End If
                 End If
             Next
             For I = 1 To Month_6.Count
-                If Val(Month_6(I).Total_Fare) > 0 Then
+                If Val(Month_6(I).Text) > 0 Then
                     If I < 16 Then
                         Rect_1.Y = Y + Add_Line + 12 * I
                         Rect_1.X = X + 372
-                        C1PdfDocument1.DrawString(Month_6(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_6(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     Else
                         Rect_1.Y = Y + Add_Line + 12 * (I - 15)
                         Rect_1.X = X + 468
-                        C1PdfDocument1.DrawString(Month_6(I).Passeger, Ft_11, Brushes.Black, Rect_1, sf_3)
+                        C1PdfDocument1.DrawString(Month_6(I).Text, Ft_11, Brushes.Black, Rect_1, sf_3)
                     End If
                 End If
             Next
             Rect_1.Y = Y + Add_Line + 204
             Rect_1.X = X + 104
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(4).Total_Fare, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(4).Text, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
             Rect_1.X = X + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(5).Total_Fare, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(5).Text, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
             Rect_1.X = X + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Total_Fare, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Text, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
 
         Catch ex As Exception
 

@@ -66,43 +66,43 @@ Partial Class PR_943_24
             For rindex As Integer = 1 To Month_7.Count
                 ' Val gives 0 for text that isn't numeric, so days with a zero, empty or
                 ' non-numeric Tn3 stay blank on the form.
-                If Val(Month_7(rindex).Tn3) > 0 Then
+                If Val(Month_7(rindex).Text) > 0 Then
                     If rindex < 16 Then
                         rectF1.Y = startY + Offset + 12 * rindex
                         rectF1.X = startX + 10
-                        C1PdfDocument1.DrawString(Month_7(rindex).Glob, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_7(rindex).Text, font, Brushes.Black, rectF1, format1)
                     Else
                         rectF1.Y = startY + Offset + 12 * (rindex - 15)
                         rectF1.X = startX + 104
-                        C1PdfDocument1.DrawString(Month_7(rindex).gr2, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_7(rindex).Text, font, Brushes.Black, rectF1, format1)
                     End If
                 End If
             Next rindex
 
             For rindex As Integer = 1 To Month_8.Count
-                If Val(Month_8(rindex).Tn3) > 0 Then
+                If Val(Month_8(rindex).Text) > 0 Then
                     If rindex < 16 Then
                         rectF1.Y = startY + Offset + 12 * rindex
                         rectF1.X = startX + 190
-                        C1PdfDocument1.DrawString(Month_8(rindex).Glob, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_8(rindex).Text, font, Brushes.Black, rectF1, format1)
                     Else
                         rectF1.Y = startY + Offset + 12 * (rindex - 15)
                         rectF1.X = startX + 283
-                        C1PdfDocument1.DrawString(Month_8(rindex).gr2, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_8(rindex).Text, font, Brushes.Black, rectF1, format1)
                     End If
                 End If
             Next rindex
 
             For rindex As Integer = 1 To Month_9.Count
-                If Val(Month_9(rindex).Tn3) > 0 Then
+                If Val(Month_9(rindex).Text) > 0 Then
                     If rindex < 16 Then
                         rectF1.Y = startY + Offset + 12 * rindex
                         rectF1.X = startX + 372
-                        C1PdfDocument1.DrawString(Month_9(rindex).Glob, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_9(rindex).Text, font, Brushes.Black, rectF1, format1)
                     Else
                         rectF1.Y = startY + Offset + 12 * (rindex - 15)
                         rectF1.X = startX + 468
-                        C1PdfDocument1.DrawString(Month_9(rindex).gr2, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_9(rindex).Text, font, Brushes.Black, rectF1, format1)
                     End If
                 End If
             Next rindex
@@ -111,54 +111,54 @@ Partial Class PR_943_24
             rectF1.X = startX + 104
             ' TotalMounths_2 is read by month number, 7 through 12. Each total is written under
             ' its month's right-hand column with apostrophes removed, at Y = 41 + 204 = 245.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(7).value, "'", ""), font, Brushes.Black, rectF1, format1)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(7).Text, "'", ""), font, Brushes.Black, rectF1, format1)
             rectF1.X = startX + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(8).value, "'", ""), font, Brushes.Black, rectF1, format1)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(8).Text, "'", ""), font, Brushes.Black, rectF1, format1)
             rectF1.X = startX + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(9).value, "'", ""), font, Brushes.Black, rectF1, format1)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(9).Text, "'", ""), font, Brushes.Black, rectF1, format1)
 
             ' The October-December block uses the same layout 227 lower, so its totals fall at 268
             ' + 204 = 472.
             Offset = 268
 
             For rindex As Integer = 1 To Month_10.Count
-                If Val(Month_10(rindex).Tn3) > 0 Then
+                If Val(Month_10(rindex).Text) > 0 Then
                     If rindex < 16 Then
                         rectF1.Y = startY + Offset + 12 * rindex
                         rectF1.X = startX + 10
-                        C1PdfDocument1.DrawString(Month_10(rindex).Glob, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_10(rindex).Text, font, Brushes.Black, rectF1, format1)
                     Else
                         rectF1.Y = startY + Offset + 12 * (rindex - 15)
                         rectF1.X = startX + 104
-                        C1PdfDocument1.DrawString(Month_10(rindex).gr2, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_10(rindex).Text, font, Brushes.Black, rectF1, format1)
                     End If
                 End If
             Next rindex
 
             For rindex As Integer = 1 To Month_11.Count
-                If Val(Month_11(rindex).Tn3) > 0 Then
+                If Val(Month_11(rindex).Text) > 0 Then
                     If rindex < 16 Then
                         rectF1.Y = startY + Offset + 12 * rindex
                         rectF1.X = startX + 190
-                        C1PdfDocument1.DrawString(Month_11(rindex).Glob, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_11(rindex).Text, font, Brushes.Black, rectF1, format1)
                     Else
                         rectF1.Y = startY + Offset + 12 * (rindex - 15)
                         rectF1.X = startX + 283
-                        C1PdfDocument1.DrawString(Month_11(rindex).gr2, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_11(rindex).Text, font, Brushes.Black, rectF1, format1)
                     End If
                 End If
             Next rindex
 
             For rindex As Integer = 1 To Month_12.Count
-                If Val(Month_12(rindex).Tn3) > 0 Then
+                If Val(Month_12(rindex).Text) > 0 Then
                     If rindex < 16 Then
                         rectF1.Y = startY + Offset + 12 * rindex
                         rectF1.X = startX + 372
-                        C1PdfDocument1.DrawString(Month_12(rindex).Glob, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_12(rindex).Text, font, Brushes.Black, rectF1, format1)
                     Else
                         rectF1.Y = startY + Offset + 12 * (rindex - 15)
                         rectF1.X = startX + 468
-                        C1PdfDocument1.DrawString(Month_12(rindex).gr2, font, Brushes.Black, rectF1, format1)
+                        C1PdfDocument1.DrawString(Month_12(rindex).Text, font, Brushes.Black, rectF1, format1)
                     End If
                 End If
             Next rindex
@@ -166,11 +166,11 @@ Partial Class PR_943_24
             'Sum
             rectF1.Y = startY + Offset + 204
             rectF1.X = startX + 104
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(10).value, "'", ""), font, Brushes.Black, rectF1, format1)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(10).Text, "'", ""), font, Brushes.Black, rectF1, format1)
             rectF1.X = startX + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(11).value, "'", ""), font, Brushes.Black, rectF1, format1)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(11).Text, "'", ""), font, Brushes.Black, rectF1, format1)
             rectF1.X = startX + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(12).value, "'", ""), font, Brushes.Black, rectF1, format1)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(12).Text, "'", ""), font, Brushes.Black, rectF1, format1)
 
             ' The total from the screen is placed alone at (372, 484).
             rectF1.X = startX + 372

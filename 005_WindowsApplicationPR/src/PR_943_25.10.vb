@@ -102,19 +102,19 @@ Partial Friend Class PR_943_25
             For J = 1 To Month_1.Count
                 ' Collections are 1-based, so J is the day number. Val gives 0 for blank or
                 ' non-numeric amounts, and only amounts above 0 get a mark.
-                If (Val(Month_1.Item(J).amount)) > 0 Then
+                If (Val(Month_1.Item(J).Text)) > 0 Then
                     ' Days 1 to 15 fill the left column. Days 16 and up reuse the same rows in the
                     ' right column. Day 16 gives 137 + 12 * 1 = 149, the same Y as day 1.
                     If J < 16 Then
                         Rectangle.Y = PageTop + itemTop + (12 * J)
                         Rectangle.X = PageLeft + (10)
                         ' The mark written is field_month, not the amount.
-                        Me.C1PdfDocument1.DrawString(Month_1.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_1.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
 
                     Else
                         Rectangle.Y = PageTop + itemTop + (12 * (J - 15))
                         Rectangle.X = PageLeft + (104)
-                        Me.C1PdfDocument1.DrawString(Month_1.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_1.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
                     End If
                 End If
             Next
@@ -122,31 +122,31 @@ Partial Friend Class PR_943_25
             ' Each month uses its own pair of columns: month 2 at 190 and 283, month 3 at 372 and
             ' 468.
             For J = 1 To Month_2.Count
-                If (Val(Month_2.Item(J).amount)) > 0 Then
+                If (Val(Month_2.Item(J).Text)) > 0 Then
                     If J < 16 Then
                         Rectangle.Y = PageTop + itemTop + (12 * J)
                         Rectangle.X = PageLeft + (190)
-                        Me.C1PdfDocument1.DrawString(Month_2.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_2.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
 
                     Else
                         Rectangle.Y = PageTop + itemTop + (12 * (J - 15))
                         Rectangle.X = PageLeft + (283)
-                        Me.C1PdfDocument1.DrawString(Month_2.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_2.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
                     End If
                 End If
             Next
 
             For J = 1 To Month_3.Count
-                If (Val(Month_3.Item(J).amount)) > 0 Then
+                If (Val(Month_3.Item(J).Text)) > 0 Then
                     If J < 16 Then
                         Rectangle.Y = PageTop + itemTop + (12 * J)
                         Rectangle.X = PageLeft + (372)
-                        Me.C1PdfDocument1.DrawString(Month_3.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_3.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
 
                     Else
                         Rectangle.Y = PageTop + itemTop + (12 * (J - 15))
                         Rectangle.X = PageLeft + (468)
-                        Me.C1PdfDocument1.DrawString(Month_3.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_3.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
                     End If
                 End If
             Next
@@ -158,13 +158,13 @@ Partial Friend Class PR_943_25
             Rectangle.X = PageLeft + (104)
             ' TotalMounths_2 items 1 to 3 are the totals for the first table's months, and items 4
             ' to 6 are for the second. It needs at least six items.
-            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(1).field_total, "", ""), f1, Brushes.Black, Rectangle, FMT)
+            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(1).Text, "", ""), f1, Brushes.Black, Rectangle, FMT)
 
             Rectangle.X = PageLeft + (283)
-            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(2).field_total, "", ""), f1, Brushes.Black, Rectangle, FMT)
+            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(2).Text, "", ""), f1, Brushes.Black, Rectangle, FMT)
 
             Rectangle.X = PageLeft + (468)
-            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(3).field_total, "", ""), f1, Brushes.Black, Rectangle, FMT)
+            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(3).Text, "", ""), f1, Brushes.Black, Rectangle, FMT)
 
 
             '************************************* Table 1 *********************************************** End
@@ -177,46 +177,46 @@ Partial Friend Class PR_943_25
             ' The second table reuses the first table's columns with itemTop = 364. Day 1 lands at
             ' 376 and the totals at 568.
             For J = 1 To Month_4.Count
-                If (Val(Month_4.Item(J).amount)) > 0 Then
+                If (Val(Month_4.Item(J).Text)) > 0 Then
                     If J < 16 Then
                         Rectangle.Y = PageTop + itemTop + (12 * J)
                         Rectangle.X = PageLeft + (10)
-                        Me.C1PdfDocument1.DrawString(Month_4.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_4.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
 
                     Else
                         Rectangle.Y = PageTop + itemTop + (12 * (J - 15))
                         Rectangle.X = PageLeft + (104)
-                        Me.C1PdfDocument1.DrawString(Month_4.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_4.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
                     End If
                 End If
             Next
 
             For J = 1 To Month_5.Count
-                If (Val(Month_5.Item(J).amount)) > 0 Then
+                If (Val(Month_5.Item(J).Text)) > 0 Then
                     If J < 16 Then
                         Rectangle.Y = PageTop + itemTop + (12 * J)
                         Rectangle.X = PageLeft + (190)
-                        Me.C1PdfDocument1.DrawString(Month_5.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_5.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
 
                     Else
                         Rectangle.Y = PageTop + itemTop + (12 * (J - 15))
                         Rectangle.X = PageLeft + (283)
-                        Me.C1PdfDocument1.DrawString(Month_5.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_5.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
                     End If
                 End If
             Next
 
             For J = 1 To Month_6.Count
-                If (Val(Month_6.Item(J).amount)) > 0 Then
+                If (Val(Month_6.Item(J).Text)) > 0 Then
                     If J < 16 Then
                         Rectangle.Y = PageTop + itemTop + (12 * J)
                         Rectangle.X = PageLeft + (372)
-                        Me.C1PdfDocument1.DrawString(Month_6.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_6.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
 
                     Else
                         Rectangle.Y = PageTop + itemTop + (12 * (J - 15))
                         Rectangle.X = PageLeft + (468)
-                        Me.C1PdfDocument1.DrawString(Month_6.Item(J).field_month, f1, Brushes.Black, Rectangle, FMT)
+                        Me.C1PdfDocument1.DrawString(Month_6.Item(J).Text, f1, Brushes.Black, Rectangle, FMT)
                     End If
                 End If
             Next
@@ -224,13 +224,13 @@ Partial Friend Class PR_943_25
 
             Rectangle.Y = PageTop + itemTop + 204
             Rectangle.X = PageLeft + (104)
-            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(4).field_total, "", ""), f1, Brushes.Black, Rectangle, FMT)
+            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(4).Text, "", ""), f1, Brushes.Black, Rectangle, FMT)
 
             Rectangle.X = PageLeft + (283)
-            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(5).field_total, "", ""), f1, Brushes.Black, Rectangle, FMT)
+            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(5).Text, "", ""), f1, Brushes.Black, Rectangle, FMT)
 
             Rectangle.X = PageLeft + (468)
-            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(6).field_total, "", ""), f1, Brushes.Black, Rectangle, FMT)
+            Me.C1PdfDocument1.DrawString(Replace(TotalMounths_2.Item(6).Text, "", ""), f1, Brushes.Black, Rectangle, FMT)
 
             '************************************* Table 2 *********************************************** End
 

@@ -62,7 +62,7 @@ Partial Friend Class PR_943_25
                 ' Position comes from the index i, not from a running count, so an entry skipped
                 ' here leaves its slot blank. Val returns 0 for text that doesn't start with a
                 ' number, so such entries are skipped too.
-                If Val(Month_7(i).DB_CardNumber) > 0 Then
+                If Val(Month_7(i).Text) > 0 Then
                     If i < 16 Then
                         ' Each block has two columns of 15 rows, 12 points apart. With X = 41,
                         ' entry 1 lands at Y 53 and entry 15 at Y 221. Entry 16 goes back to Y 53
@@ -70,12 +70,12 @@ Partial Friend Class PR_943_25
                         NewBoundsy.Y = y1 + X + 12 * i
                         NewBoundsy.X = x1 + 10
 
-                        C1PdfDocument1.DrawString(Month_7(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_7(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     Else
                         NewBoundsy.Y = y1 + X + 12 * (i - 15)
                         NewBoundsy.X = x1 + 104
 
-                        C1PdfDocument1.DrawString(Month_7(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_7(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     End If
 
                 End If
@@ -83,34 +83,34 @@ Partial Friend Class PR_943_25
 
             ''''''''''''''''''''''''''''''''''''''
             For i = 1 To Month_8.Count
-                If Val(Month_8(i).DB_CardNumber) > 0 Then
+                If Val(Month_8(i).Text) > 0 Then
                     If i < 16 Then
                         NewBoundsy.Y = y1 + X + 12 * i
                         NewBoundsy.X = x1 + 190
 
-                        C1PdfDocument1.DrawString(Month_8(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_8(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     Else
                         NewBoundsy.Y = y1 + X + 12 * (i - 15)
                         NewBoundsy.X = x1 + 283
 
-                        C1PdfDocument1.DrawString(Month_8(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_8(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     End If
 
                 End If
             Next
             '''''''''''''''''''''''''''''''''''''''''''''''
             For i = 1 To Month_9.Count
-                If Val(Month_9(i).DB_CardNumber) > 0 Then
+                If Val(Month_9(i).Text) > 0 Then
                     If i < 16 Then
                         NewBoundsy.Y = y1 + X + 12 * i
                         NewBoundsy.X = x1 + 372
 
-                        C1PdfDocument1.DrawString(Month_9(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_9(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     Else
                         NewBoundsy.Y = y1 + X + 12 * (i - 15)
                         NewBoundsy.X = x1 + 468
 
-                        C1PdfDocument1.DrawString(Month_9(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_9(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
 
                     End If
                 End If
@@ -123,59 +123,59 @@ Partial Friend Class PR_943_25
             NewBoundsy.X = x1 + 104
             ' TotalMounths_2 is indexed by month number, so it must hold at least 12 items for
             ' months 7 to 12.
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(7).DB_Calls, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(7).Text, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
             NewBoundsy.X = x1 + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(8).DB_Calls, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(8).Text, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
             NewBoundsy.X = x1 + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(9).DB_Calls, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(9).Text, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
             ''''''''''''''''''''''''''''''''
             X = 268
             For i = 1 To Month_10.Count
-                If Val(Month_10(i).DB_CardNumber) > 0 Then
+                If Val(Month_10(i).Text) > 0 Then
                     If i < 16 Then
                         NewBoundsy.Y = y1 + X + 12 * i
                         NewBoundsy.X = x1 + 10
 
-                        C1PdfDocument1.DrawString(Month_10(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_10(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     Else
                         NewBoundsy.Y = y1 + X + 12 * (i - 15)
                         NewBoundsy.X = x1 + 104
 
-                        C1PdfDocument1.DrawString(Month_10(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_10(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     End If
 
                 End If
             Next
             ''''''''''''''''''''''''''''''''''''''
             For i = 1 To Month_11.Count
-                If Val(Month_11(i).DB_CardNumber) > 0 Then
+                If Val(Month_11(i).Text) > 0 Then
                     If i < 16 Then
                         NewBoundsy.Y = y1 + X + 12 * i
                         NewBoundsy.X = x1 + 190
 
-                        C1PdfDocument1.DrawString(Month_11(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_11(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     Else
                         NewBoundsy.Y = y1 + X + 12 * (i - 15)
                         NewBoundsy.X = x1 + 283
 
-                        C1PdfDocument1.DrawString(Month_11(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_11(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     End If
 
                 End If
             Next
             '''''''''''''''''''''''''''''''''''''''''''''''
             For i = 1 To Month_12.Count
-                If Val(Month_12(i).DB_CardNumber) > 0 Then
+                If Val(Month_12(i).Text) > 0 Then
                     If i < 16 Then
                         NewBoundsy.Y = y1 + X + 12 * i
                         NewBoundsy.X = x1 + 372
 
-                        C1PdfDocument1.DrawString(Month_12(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_12(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
                     Else
                         NewBoundsy.Y = y1 + X + 12 * (i - 15)
                         NewBoundsy.X = x1 + 468
 
-                        C1PdfDocument1.DrawString(Month_12(i).DB_Calls, normalFont11, Brushes.Black, NewBoundsy, sf)
+                        C1PdfDocument1.DrawString(Month_12(i).Text, normalFont11, Brushes.Black, NewBoundsy, sf)
 
                     End If
                 End If
@@ -183,11 +183,11 @@ Partial Friend Class PR_943_25
 
             NewBoundsy.Y = y1 + X + 204
             NewBoundsy.X = x1 + 104
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(10).DB_Calls, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(10).Text, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
             NewBoundsy.X = x1 + 283
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(11).DB_Calls, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(11).Text, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
             NewBoundsy.X = x1 + 468
-            C1PdfDocument1.DrawString(Replace(TotalMounths_2(12).DB_Calls, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
+            C1PdfDocument1.DrawString(Replace(TotalMounths_2(12).Text, ".00", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
             ''''''''''''''''''''''''
 
 

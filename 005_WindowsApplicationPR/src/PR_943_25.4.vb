@@ -82,30 +82,30 @@ Partial Class PR_943_25
                             If intMonth = 1 Then
                                 ' Collection items are 1-based, so the day number indexes the
                                 ' field directly.
-                                Month_1.Item(intDays).Value = FormatNumber(Val(Month_1.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_1.Item(intDays).Text = FormatNumber(Val(Month_1.Item(intDays).Text) + dblTaxToSS, 2)
 
                             ElseIf intMonth = 2 Then
-                                Month_2.Item(intDays).Value = FormatNumber(Val(Month_2.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_2.Item(intDays).Text = FormatNumber(Val(Month_2.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 3 Then
-                                Month_3.Item(intDays).Value = FormatNumber(Val(Month_3.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_3.Item(intDays).Text = FormatNumber(Val(Month_3.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 4 Then
-                                Month_4.Item(intDays).Value = FormatNumber(Val(Month_4.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_4.Item(intDays).Text = FormatNumber(Val(Month_4.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 5 Then
-                                Month_5.Item(intDays).Value = FormatNumber(Val(Month_5.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_5.Item(intDays).Text = FormatNumber(Val(Month_5.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 6 Then
-                                Month_6.Item(intDays).Value = FormatNumber(Val(Month_6.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_6.Item(intDays).Text = FormatNumber(Val(Month_6.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 7 Then
-                                Month_7.Item(intDays).Value = FormatNumber(Val(Month_7.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_7.Item(intDays).Text = FormatNumber(Val(Month_7.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 8 Then
-                                Month_8.Item(intDays).Value = FormatNumber(Val(Month_8.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_8.Item(intDays).Text = FormatNumber(Val(Month_8.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 9 Then
-                                Month_9.Item(intDays).Value = FormatNumber(Val(Month_9.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_9.Item(intDays).Text = FormatNumber(Val(Month_9.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 10 Then
-                                Month_10.Item(intDays).Value = FormatNumber(Val(Month_10.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_10.Item(intDays).Text = FormatNumber(Val(Month_10.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 11 Then
-                                Month_11.Item(intDays).Value = FormatNumber(Val(Month_11.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_11.Item(intDays).Text = FormatNumber(Val(Month_11.Item(intDays).Text) + dblTaxToSS, 2)
                             ElseIf intMonth = 12 Then
-                                Month_12.Item(intDays).Value = FormatNumber(Val(Month_12.Item(intDays).Value) + dblTaxToSS, 2)
+                                Month_12.Item(intDays).Text = FormatNumber(Val(Month_12.Item(intDays).Text) + dblTaxToSS, 2)
                             End If
                         End If
 
@@ -114,11 +114,11 @@ Partial Class PR_943_25
                 Next intDays
 
                 If ComboBox1.SelectedIndex = 0 Then   'Total Mounth Check  Oct 23, 2018
-                    TotalMounths_1.Item(intMonth).Value = FormatNumber(dblTotal, 2)
+                    TotalMounths_1.Item(intMonth).Text = FormatNumber(dblTotal, 2)
                 End If
 
                 ' Written in both modes; TotalMounths_1 only in monthly mode.
-                TotalMounths_2.Item(intMonth).Value = FormatNumber(dblTotal, 2)
+                TotalMounths_2.Item(intMonth).Text = FormatNumber(dblTotal, 2)
 
                 ' Each month is rounded to cents before it joins the year total.
                 dblTotalApply = dblTotalApply + CDbl(FormatNumber(dblTotal, 2))

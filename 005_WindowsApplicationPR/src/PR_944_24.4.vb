@@ -198,13 +198,13 @@ Partial Class PR_944_24
                 fmt.Alignment = StringAlignment.Far
                 For i As Integer = 1 To 12
                     ' Months is a Collection, so indexing starts at 1 and all 12 items must exist.
-                    ' The item whose DateName is "ธันวาคม" gets no total printed.
-                    If Months(i).DateName <> "ธันวาคม" Then
-                        ' StartRow and StartColumn are in the same screen units as the field
-                        ' Locations, so they take the same scale factors.
-                        rect.Y = g_currY + Months(i).StartRow * g_ColWidth
-                        rect.X = g_currX + Months(i).StartColumn * g_LineHeight
-                        Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Months(i).TotalAmount, 2, False), Heading1Font, Brushes.Black, rect, fmt)
+                    ' A month with no liability gets no total printed.
+                    If Months(i).Text <> "" Then
+                        ' The box Locations are in screen units and take the same scale factors as
+                        ' the other fields.
+                        rect.Y = g_currY + Months(i).Location.Y * g_ColWidth
+                        rect.X = g_currX + Months(i).Location.X * g_LineHeight
+                        Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Months(i).Text, 2, False), Heading1Font, Brushes.Black, rect, fmt)
                     End If
                 Next
             End If

@@ -228,11 +228,11 @@ Partial Class PR_944_25
                 ' A Collection is indexed from 1, so 1 To 12 covers twelve entries. Fewer than
                 ' twelve entries would throw at the missing index.
                 For intCol As Integer = 1 To 12
-                    ' Entries whose lblCode is "Y" are skipped and leave their cell blank.
-                    If Months(intCol).lblCode <> "Y" Then
-                        cellRect.Y = y + (Months(intCol).tbLocation.Y * H)
-                        cellRect.X = x + (Months(intCol).tbLocation.X * W)
-                        Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(CStr(Months(intCol).tbValue), 2, False), myPrinterFont, Brushes.Black, cellRect, str)
+                    ' Months with no liability are skipped and leave their cell blank.
+                    If Months(intCol).Text <> "" Then
+                        cellRect.Y = y + (Months(intCol).Location.Y * H)
+                        cellRect.X = x + (Months(intCol).Location.X * W)
+                        Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(CStr(Months(intCol).Text), 2, False), myPrinterFont, Brushes.Black, cellRect, str)
                     End If
                 Next
             End If

@@ -225,7 +225,7 @@ Partial Friend Class PR_944_26
                     If Months(I).Name <> "" Then
                         rect.Y = YCol + Months(I).Location.Y * YPix
                         rect.X = XCol + Months(I).Location.X * XPix
-                        C1PdfDocument1.DrawString(ConvertPrintingAmount(Months(I).Value, 2, False), MyArial_Bld12, Brushes.Black, rect, sf)
+                        C1PdfDocument1.DrawString(ConvertPrintingAmount(Months(I).Text, 2, False), MyArial_Bld12, Brushes.Black, rect, sf)
                     End If
                 Next
             End If

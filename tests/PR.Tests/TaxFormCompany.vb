@@ -184,7 +184,7 @@ Public Class TaxFormCompany
                                                  .SSN = New WELSANOR.MainSecurityManager().StringEncrypt("123-45-6789", Module_MSG.g_MSGText),
                                                  .IdAddress = address.Id, .EmpType = CShort(type), .StateCode = state, .SUICode = state,
                                                  .FWT = True, .FICA = True, .MED = True, .FUTA = True, .SWT = True, .SUI = True, .SDI = True,
-                                                 .DateHired = New Date(2020, 1, 6), .Field14b_1Code = "", .Field14b_2Code = ""}
+                                                 .DateHired = New Date(2020, 1, 6), .FederalMaritalStatus = 1, .StateMaritalStatus = 1, .Field14b_1Code = "", .Field14b_2Code = ""}
             db.PR_EmployeeInfo.InsertOnSubmit(emp)
             db.SubmitChanges()
             Return emp.Id
