@@ -121,6 +121,14 @@ Module Module_CreateCheck
             ' The surcharge is only considered when the base Medicare tax is positive. A zero or
             ' negative base gives a total of 0.
             If decTaxMedicare > 0 Then
+                ' The additional Medicare tables code the filing status 4 to 7; the employee's is
+                ' the index of its list (1 single, 2 married filing separately, 3 head of
+                ' household, 0 married).
+                Select Case intFilingStatus
+                    Case 1, 2 : intFilingStatus = _FilingStatusTypes.single_or_married_filing_separately
+                    Case 3 : intFilingStatus = _FilingStatusTypes.head_of_household
+                    Case 0 : intFilingStatus = _FilingStatusTypes.married_filing_jointly
+                End Select
                 decMedicareSubjectYTDWages = GetMedicareSubjectWagesForEmployee(strYear, CStr(EmployeeID))
                 decMedicareSubjectLimit = GetEmployeeHiMedicareWagesLimit(strYear, intFilingStatus)
                 decHiMedicareRate = GetEmployeeHiMedicareRate(strYear, intFilingStatus)

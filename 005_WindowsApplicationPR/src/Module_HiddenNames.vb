@@ -246,7 +246,7 @@ Partial Module HiddenNames
     Friend Const gstrWorkCompensation As String = "gstrWorkCompensation"
     Friend Const gc_SecondaryCheckedValue As String = "gc_SecondaryCheckedValue"
     Friend Const gc_SecondaryUncheckValue As String = "gc_SecondaryUncheckValue"
-    Friend Const gc_scrCAName As String = "gc_scrCAName"
+    Friend Const gc_scrCAName As String = "California"
     Friend Const gc_strLine6 As String = "gc_strLine6"
     Friend Const gc_strLine6a As String = "gc_strLine6a"
     Friend Const gc_strLine7c As String = "gc_strLine7c"

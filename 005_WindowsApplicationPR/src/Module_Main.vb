@@ -27,9 +27,14 @@ Partial Module Module_Main
     Friend listEmployeesReport
     Friend listATFPayInformation
     Friend listATFDedductionInformation
-    Friend listBox12_W3
+    ' The box-12 codes that add into W-3 box 12a (deferred compensation).
+    Friend listBox12_W3 = New List(Of String)({"D", "E", "F", "G", "H", "S", "Y", "AA", "BB", "EE"})
     Friend listBox14_W2
-    Friend listCopy_W2_Old, listCopy_W2_New, listCopy_W2_New_Year, listCopy_W2GU
+    ' The copies of Form W-2 (and W-2GU) the print offers, in the order of the form.
+    Friend listCopy_W2_Old = New List(Of String)({"Copy A - For Social Security Administration", "Copy 1 - For State, City, or Local Tax Department", "Copy B - To Be Filed With Employee's FEDERAL Tax Return", "Copy C - For EMPLOYEE'S RECORDS", "Copy 2 - To Be Filed With Employee's State, City, or Local Income Tax Return", "Copy D - For Employer"})
+    Friend listCopy_W2_New = listCopy_W2_Old
+    Friend listCopy_W2_New_Year = listCopy_W2_Old
+    Friend listCopy_W2GU = New List(Of String)({"Form GU Copy A", "Form GU Copy 1", "Form GU Copy B", "Form GU Copy C", "Form GU Copy 2", "Form GU Copy D"})
     Friend list1099SpesialName
     ' States with no tax on wages, and states with no minimum wage law of their own.
     Friend listStateNoIncome = New StateLocalTaxList({"AK", "FL", "NV", "NH", "SD", "TN", "TX", "WA", "WY"})

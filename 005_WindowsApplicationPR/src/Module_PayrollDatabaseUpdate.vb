@@ -217,7 +217,7 @@ Module Module_PayrollDatabaseUpdate
     Friend Sub UpdateIDInt(EmployeeId As Long, IdInt As Integer)
         Using Gdb = New MyDatabaseContext(g_strConnectionString)
             ' Both values are numeric types, so they appear in the SQL as plain numbers.
-            Gdb.ExecuteCommand("UPDATE PR_EmployeeInfo SET EmpIDInt = " & IdInt & " WHERE Id = " & EmployeeId)
+            Gdb.ExecuteCommand("UPDATE PR_EmployeePersonnel SET Id_Int = " & IdInt & " WHERE Id = " & EmployeeId)
         End Using
     End Sub
 

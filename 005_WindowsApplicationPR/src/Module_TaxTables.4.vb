@@ -57,16 +57,16 @@ Partial Module Module_TaxTables
             ' throws and the Catch returns 0.
             Select Case enumType
                 Case PreTaxTypeLimit.EmployeeSocialSecurityTaxLimit
-                    strXMLNodePath = "/Employee/SocialSecurityTaxes/Limits/Limit"
+                    strXMLNodePath = "//Employee/SocialSecurityTaxes/Limits/Limit"
                 Case PreTaxTypeLimit.EmployerSocialSecurityTaxLimit
-                    strXMLNodePath = "/Employer/SocialSecurityTaxes/Limits/Limit"
+                    strXMLNodePath = "//Employer/SocialSecurityTaxes/Limits/Limit"
                 Case PreTaxTypeLimit.EmployerFuileTaxLimit
                     ' Same node that GetEmployerFUTATaxLimit reads.
-                    strXMLNodePath = "/Employer/FutaTaxes/Limits/WageBase"
+                    strXMLNodePath = "//Employer/FutaTaxes/Limits/WageBase"
             End Select
             ' The paths carry no prefix, so they match only elements in no namespace, and the "n"
-            ' mapping plays no part in them. Each path starts at the document root, so it matches
-            ' only when the file's root element is its first step, Employee or Employer.
+            ' mapping plays no part in them. Each path finds its Employee or Employer section
+            ' anywhere in the year's file, which also holds the tables the other readers ask for.
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             ' When several nodes match, the last one wins. When none match, the result stays 0 and
             ' no message is shown, so a 0 from here cannot be told apart from a failed read.
@@ -170,7 +170,7 @@ Partial Module Module_TaxTables
 
             ' Same lookup rules as GetPreTaxLimit: last match wins, 0 when nothing matches or the
             ' read fails, and the value is rounded to two decimals.
-            strXMLNodePath = "/Employee/SocialSecurityTaxes/Rates/Rate"
+            strXMLNodePath = "//Employee/SocialSecurityTaxes/Rates/Rate"
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist
@@ -234,7 +234,7 @@ Partial Module Module_TaxTables
 
             ' Same node that GetPreTaxLimit reads for EmployeeSocialSecurityTaxLimit, with the
             ' same rules.
-            strXMLNodePath = "/Employee/SocialSecurityTaxes/Limits/Limit"
+            strXMLNodePath = "//Employee/SocialSecurityTaxes/Limits/Limit"
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist
@@ -297,7 +297,7 @@ Partial Module Module_TaxTables
 
             ' Same lookup and two-decimal rounding as GetPreTaxLimit; a rate with more than two
             ' decimals loses the rest.
-            strXMLNodePath = "/Employer/HiMedicareTaxes/Rates/Rate"
+            strXMLNodePath = "//Employer/HiMedicareTaxes/Rates/Rate"
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist
@@ -360,7 +360,7 @@ Partial Module Module_TaxTables
 
             ' Same lookup and two-decimal rounding as GetPreTaxLimit; a rate with more than two
             ' decimals loses the rest.
-            strXMLNodePath = "/Employer/FutaTaxes/Rates/Rate"
+            strXMLNodePath = "//Employer/FutaTaxes/Rates/Rate"
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist
@@ -422,7 +422,7 @@ Partial Module Module_TaxTables
             xmlDoc.Load(inputStream)
 
             ' Same node that GetPreTaxLimit reads for EmployerFuileTaxLimit, with the same rules.
-            strXMLNodePath = "/Employer/FutaTaxes/Limits/WageBase"
+            strXMLNodePath = "//Employer/FutaTaxes/Limits/WageBase"
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist
@@ -485,7 +485,7 @@ Partial Module Module_TaxTables
 
             ' Same lookup and two-decimal rounding as GetPreTaxLimit; a rate with more than two
             ' decimals loses the rest.
-            strXMLNodePath = "/Employer/SocialSecurityTaxes/Rates/Rate"
+            strXMLNodePath = "//Employer/SocialSecurityTaxes/Rates/Rate"
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist
@@ -548,7 +548,7 @@ Partial Module Module_TaxTables
 
             ' Same node that GetPreTaxLimit reads for EmployerSocialSecurityTaxLimit, with the
             ' same rules.
-            strXMLNodePath = "/Employer/SocialSecurityTaxes/Limits/Limit"
+            strXMLNodePath = "//Employer/SocialSecurityTaxes/Limits/Limit"
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist
@@ -657,8 +657,8 @@ Partial Module Module_TaxTables
             xmlDoc.Load(inputStream)
 
             ' married_filing_jointly, for example, gives
-            ' "/Employee/HiMedicareTaxes/Rates/Rate[Code='5']".
-            strXMLNodePath = "/Employee/HiMedicareTaxes/Rates/Rate[" & strFilingStatus
+            ' "//Employee/HiMedicareTaxes/Rates/Rate[Code='5']".
+            strXMLNodePath = "//Employee/HiMedicareTaxes/Rates/Rate[" & strFilingStatus
 
             Dim nodelist As Xml.XmlNodeList = xmlDoc.SelectNodes(strXMLNodePath, nsmgr)
             For Each node As XmlNode In nodelist

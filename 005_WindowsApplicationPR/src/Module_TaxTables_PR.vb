@@ -207,7 +207,7 @@ Partial Module Module_TaxTables
         Dim dblResult As Decimal = 0
         Dim strPath As String = String.Empty
 
-        strPath = "AmericanTaxTable/Tables/Table/AllowancesAdjustment/AllowanceAmount[@Eligibility=" & strStatus
+        strPath = "//AmericanTaxTable/Tables/Table/AllowancesAdjustment/AllowanceAmount[@Eligibility='" & strStatus & "']"
 
         Dim resultNodes As Xml.XmlNodeList = xml_doc.SelectNodes(strPath, nsm)
 
@@ -284,7 +284,7 @@ Partial Module Module_TaxTables
         ' The Step 2 checkbox takes precedence over the hire date and skips every allowance or
         ' exemption adjustment.
         If blnBoxW4Step2 Then
-            strPath = "AmericanTaxTable/Tables/Table[@ID=15]/Tax[@Frequency=""Annual""]/Status[@MaritalStatus=""" & strStatus & """]/TaxAmount"
+            strPath = "//AmericanTaxTable/Tables/Table[@ID=15]/Tax[@Frequency=""Annual""]/Status[@MaritalStatus=""" & strStatus & """]/TaxAmount"
         Else
             If blnNeedOlderTable Then
                 ' Exemptions are capped at 10 before being multiplied by the per-exemption
@@ -293,7 +293,7 @@ Partial Module Module_TaxTables
                     intFederalExempt = 10
                 End If
                 dblTaxableWages = dblTaxableWages - (intFederalExempt * GetFederalAdjustedAmount(xml_doc, nsm, Global_PR_Parameters.intEmployeeAdjustedAmount))
-                strPath = "AmericanTaxTable/Tables/Table[@ID=10]/Tax[@Frequency=""Annual""]/Status[@MaritalStatus=""" & strStatus & """]/TaxAmount"
+                strPath = "//AmericanTaxTable/Tables/Table[@ID=10]/Tax[@Frequency=""Annual""]/Status[@MaritalStatus=""" & strStatus & """]/TaxAmount"
             Else  '01/01/2020
                 ' Under the newer rules only status 1 uses the single adjustment; every other
                 ' status, head of household included, uses the married-and-head amount.
@@ -302,7 +302,7 @@ Partial Module Module_TaxTables
                 Else
                     dblTaxableWages = dblTaxableWages - GetFederalAdjustedAmount(xml_doc, nsm, Global_PR_Parameters.intEmployeeAdjustedAmount_MarriedAndHead2020)
                 End If
-                strPath = "AmericanTaxTable/Tables/Table[@ID=15]/Tax[@Frequency=""Annual""]/Status[@MaritalStatus=""" & strStatus & """]/TaxAmount"
+                strPath = "//AmericanTaxTable/Tables/Table[@ID=15]/Tax[@Frequency=""Annual""]/Status[@MaritalStatus=""" & strStatus & """]/TaxAmount"
             End If
         End If
 

@@ -201,7 +201,7 @@ Partial Class PR_GTNEntries
         End If
     End Sub
 
-    Private Sub PR_GTNEntries_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub PR_GTNEntries_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         ' Enter works as Tab on this form, except in the pay grid, where Enter is left to the
         ' grid's own editing.
         If e.KeyChar = Chr(Keys.Enter) Then

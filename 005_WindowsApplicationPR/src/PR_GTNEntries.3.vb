@@ -55,61 +55,61 @@ Partial Class PR_GTNEntries
                 If C1FlexGrid5.Item(icounter, 5) IsNot Nothing Then
 
                     If C1FlexGrid5.Item(icounter, 6) <> 0 Then
-                        Dim oDeduction As Object = New PR_DeductionInformation With {.PostID = lID}
+                        Dim oDeduction As Object = New PR_DeductionInformation With {.PostID = lID, .Main_CheckRegister = oCheck}
                         With oDeduction
 
-                            .DeductionAmount = FormatNumber(C1FlexGrid5.Item(icounter, 6), 2)
+                            .Amount = FormatNumber(C1FlexGrid5.Item(icounter, 6), 2)
 
-                            .DeductionCode = C1FlexGrid5.Item(icounter, 5)
+                            .IdDescription = C1FlexGrid5.Item(icounter, 5)
 
 
                             Select Case C1FlexGrid5.Item(icounter, 5)
                                 Case 20
 
                                     If C1FlexGrid5.Item(icounter, 7) IsNot Nothing Then
-                                        .DeductionPrimary = C1FlexGrid5.Item(icounter, 7)
+                                        .StateCode = C1FlexGrid5.Item(icounter, 7)
                                     End If
                                 Case 21
 
                                     If C1FlexGrid5.Item(icounter, 7) IsNot Nothing Then
-                                        .DeductionPrimary = C1FlexGrid5.Item(icounter, 7)
-                                        Select Case .DeductionPrimary
+                                        .StateCode = C1FlexGrid5.Item(icounter, 7)
+                                        Select Case .StateCode
                                             Case "45", "47"
-                                                .DeductionSecondary = C1FlexGrid5.Item(icounter, 8) & ""
+                                                .AddCode = C1FlexGrid5.Item(icounter, 8) & ""
                                         End Select
                                     End If
                                 Case 22, 23
 
                                     If C1FlexGrid5.Item(icounter, 7) IsNot Nothing Then
-                                        .DeductionPrimary = C1FlexGrid5.Item(icounter, 7)
-                                        ' Codes 22 and 23 take their unit number from the job
+                                        .LocalID = C1FlexGrid5.Item(icounter, 7)
+                                        ' Codes 22 and 23 take their state from the work state
                                         ' combo box, not from the grid row.
-                                        .DeductionUnitNumb = ComboBox9.Text
+                                        .StateCode = ComboBox9.Text
                                     End If
 
                             End Select
                             ' This second Select runs for every deduction code after the first one
-                            ' and can overwrite DeductionPrimary and DeductionSecondary. For "45"
-                            ' and "47" it only overwrites them when column 8 holds text.
+                            ' and can overwrite StateCode and AddCode. For "45" and "47" it only
+                            ' overwrites them when column 8 holds text.
                             Select Case C1FlexGrid5.Item(icounter, 7)
                                 Case "45", "47"
 
                                     If Not IsNothing(C1FlexGrid5.Item(icounter, 8)) Then
                                         If C1FlexGrid5.Item(icounter, 8).ToString.Length > 0 Then
-                                            .DeductionPrimary = C1FlexGrid5.Item(icounter, 7)
-                                            .DeductionSecondary = C1FlexGrid5.Item(icounter, 8)
+                                            .StateCode = C1FlexGrid5.Item(icounter, 7)
+                                            .AddCode = C1FlexGrid5.Item(icounter, 8)
                                         End If
                                     End If
                                 Case "60"
                                     ' When the deduction code matches m_StateOR_STT_ID, only the
-                                    ' primary value is stored and column 8 is ignored.
+                                    ' state value is stored and column 8 is ignored.
                                     If m_StateOR_STT_ID = C1FlexGrid5.Item(icounter, 5) Then
-                                        .DeductionPrimary = C1FlexGrid5.Item(icounter, 7)
+                                        .StateCode = C1FlexGrid5.Item(icounter, 7)
                                     Else
                                         If Not IsNothing(C1FlexGrid5.Item(icounter, 8)) Then
                                             If C1FlexGrid5.Item(icounter, 8).ToString.Length > 0 Then
-                                                .DeductionPrimary = C1FlexGrid5.Item(icounter, 7)
-                                                .DeductionSecondary = C1FlexGrid5.Item(icounter, 8)
+                                                .StateCode = C1FlexGrid5.Item(icounter, 7)
+                                                .AddCode = C1FlexGrid5.Item(icounter, 8)
                                             End If
                                         End If
                                     End If
@@ -126,48 +126,45 @@ Partial Class PR_GTNEntries
             For icounter As Integer = C1FlexGrid4.Rows.Fixed To C1FlexGrid4.Rows.Count - 1
 
                 'save pay information
-                Dim oPayInfo As Object = New PR_PayInformation With {.PostID = lID, .TaxMethod = CInt(0), .PayType = True}
+                Dim oPayInfo As Object = New PR_PayInformation With {.PostID = lID, .Main_CheckRegister = oCheck, .TaxMethod = CInt(0), .PayType = True}
                 With oPayInfo
 
-                    .RegularHours = 0
-                    .OvertimeHours = 0
-                    .HolidayHours = 0
-                    .VacationHours = 0
-                    .SickHours = 0
-                    .SpecialHours = 0
-                    .MilesHours = 0
-                    .BreakHours = 0
-                    .LeadWorkHours = 0
+                    .RegHours = 0
+                    .OTHours = 0
+                    .DTHours = 0
 
-                    .CombineCode = C1FlexGrid4.Item(icounter, 0)
-                    .EmployeeId = m_EmployeeSubjectInfo
+                    .IdDescription = C1FlexGrid4.Item(icounter, 0)
 
 
-                    .PayCodeId = C1FlexGrid4.Item(icounter, 18)
+                    .PTFlagInfo = C1FlexGrid4.Item(icounter, 18)
 
+                    ' The kind of hours: 0 regular, 1 overtime, 2 double time, 3 holiday; a line
+                    ' paid by the hour ("TC") is 1 unless its code says otherwise, one paid as an
+                    ' amount 0.
+                    .PayMethod = If(C1FlexGrid4.Item(icounter, 1) = "TC", "1", "0")
                     Select Case C1FlexGrid4.Item(icounter, 1)
                         Case "Regular Hrs"
-                            .RegularHours = 0
+                            .PayMethod = "0"
 
                         Case "Over Time Hrs"
-                            .OvertimeHours = 1
+                            .PayMethod = "1"
                         Case "Double Time Hrs"
-                            .OvertimeHours = 2
+                            .PayMethod = "2"
                         Case "Holiday Hrs"
-                            .HolidayHours = 3
+                            .PayMethod = "3"
 
                     End Select
 
-                    If .HourType > 0 AndAlso C1FlexGrid4.Item(icounter, 2).ToString.Length > 0 Then
-                        .RateFactor = C1FlexGrid4.Item(icounter, 2)
+                    If C1FlexGrid4.Item(icounter, 2) IsNot Nothing AndAlso C1FlexGrid4.Item(icounter, 2).ToString.Length > 0 Then
+                        .Rate = C1FlexGrid4.Item(icounter, 2)
                     End If
                     ' Empty hour cells leave the field unset, and the rate is stored only
                     ' alongside its hours.
                     If Not IsNothing(C1FlexGrid4.Item(icounter, 3)) Then
                         If C1FlexGrid4.Item(icounter, 3).ToString.Length > 0 Then
-                            .Regular = ConvertRateHoursToMinutes((C1FlexGrid4.Item(icounter, 3).ToString))
-                            If .PayType = 1 Then
-                                .RegularRate = FormatNumber(ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 15)), 2)
+                            .RegHours = ConvertRateHoursToMinutes((C1FlexGrid4.Item(icounter, 3).ToString))
+                            If .PayType Then
+                                .RegAmount = FormatNumber(ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 15)), 2)
                             End If
 
                         End If
@@ -177,9 +174,9 @@ Partial Class PR_GTNEntries
 
                     If Not IsNothing(C1FlexGrid4.Item(icounter, 4)) Then
                         If C1FlexGrid4.Item(icounter, 4).ToString.Length > 0 Then
-                            .Overtime = ConvertRateHoursToMinutes((C1FlexGrid4.Item(icounter, 4).ToString))
-                            If .PayType = 1 Then
-                                .OvertimeRate = FormatNumber(ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 16)), 2)
+                            .OTHours = ConvertRateHoursToMinutes((C1FlexGrid4.Item(icounter, 4).ToString))
+                            If .PayType Then
+                                .OTAmount = FormatNumber(ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 16)), 2)
                             End If
 
                         End If
@@ -187,50 +184,50 @@ Partial Class PR_GTNEntries
 
                     If Not IsNothing(C1FlexGrid4.Item(icounter, 5)) Then
                         If C1FlexGrid4.Item(icounter, 5).ToString.Length > 0 Then
-                            .DoubleTime = ConvertRateHoursToMinutes((C1FlexGrid4.Item(icounter, 5).ToString))
-                            If .PayType = 1 Then
-                                .DoubleTimeRate = FormatNumber(ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 17)), 2)
+                            .DTHours = ConvertRateHoursToMinutes((C1FlexGrid4.Item(icounter, 5).ToString))
+                            If .PayType Then
+                                .DTAmount = FormatNumber(ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 17)), 2)
                             End If
 
                         End If
                     End If
 
-                    ' Total and Amount are stored only for a positive column 6, and TotalPay only
-                    ' for a positive column 7, so zero or negative lines keep their defaults.
+                    ' The units are stored only for a positive column 6, and the amount only for a
+                    ' positive column 7, so zero or negative lines keep their defaults.
                     If ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 6)) > 0 Then
-                        .Total = C1FlexGrid4.Item(icounter, 6)
-                        .Amount = FormatNumber(C1FlexGrid4.Item(icounter, 7), 2)
+                        .PCNumber = C1FlexGrid4.Item(icounter, 6)
+                        .TotalAmount = FormatNumber(C1FlexGrid4.Item(icounter, 7), 2)
                     End If
 
                     If ConvertCurrentToDouble(C1FlexGrid4.Item(icounter, 7)) > 0 Then
-                        .TotalPay = FormatNumber(C1FlexGrid4.Item(icounter, 7), 2)
+                        .TotalAmount = FormatNumber(C1FlexGrid4.Item(icounter, 7), 2)
                     End If
 
                     If C1FlexGrid4.Item(icounter, 8) IsNot Nothing Then
-                        .Descripton = C1FlexGrid4.Item(icounter, 8)
+                        .WorkCompRate = C1FlexGrid4.Item(icounter, 8)
                     Else
-                        ' An empty description cell is stored as 0, not left empty.
-                        .Descripton = 0
+                        ' An empty rate cell is stored as 0, not left empty.
+                        .WorkCompRate = 0
                     End If
                     If C1FlexGrid4.Item(icounter, 9) IsNot Nothing Then
-                        ' A value of 1, "VACATION" or blank in column 9 is not stored as miles;
-                        ' any other value is.
+                        ' A value of 1, "VACATION" or blank in column 9 is not stored as the
+                        ' department; any other value is.
                         If (C1FlexGrid4.Item(icounter, 9) = 1 Or C1FlexGrid4.Item(icounter, 9).ToString = "VACATION" Or C1FlexGrid4.Item(icounter, 9).ToString.Trim.Length = 0) Then
                         Else
-                            .Miles = C1FlexGrid4.Item(icounter, 9)
+                            .DeptID = C1FlexGrid4.Item(icounter, 9)
                         End If
                     End If
-                    .JobNumber = ComboBox9.Text.ToUpper
-                    .Employee = ComboBox7.Text.ToUpper
-                    .Vender = ComboBox6.Text.ToUpper
+                    .StateCode = ComboBox9.Text.ToUpper
+                    .SUICode = ComboBox7.Text.ToUpper
+                    .StateOtherCode = ComboBox6.Text.ToUpper
 
                     If C1FlexGrid7.Item(0, 0) IsNot Nothing Then
 
-                        .PayCode = C1FlexGrid7.Item(0, 0)
+                        .IdLocal = C1FlexGrid7.Item(0, 0)
 
                     End If
                     If C1FlexGrid8.Item(0, 0) IsNot Nothing Then
-                        .WorkComp = C1FlexGrid8.Item(0, 0)
+                        .IdOtherLocal = C1FlexGrid8.Item(0, 0)
                     End If
 
                 End With
@@ -243,54 +240,45 @@ Partial Class PR_GTNEntries
 
 
                 'save pay information
-                Dim oPayInfo As Object = New PR_PayInformation With {.PostID = lID, .PayType = False}
+                Dim oPayInfo As Object = New PR_PayInformation With {.PostID = lID, .Main_CheckRegister = oCheck, .PayType = False}
                 With oPayInfo
 
-                    .HourType = 0
-                    .RegularHours = 0
-                    .OvertimeHours = 0
-                    .HolidayHours = 0
-                    .VacationHours = 0
-                    .SickHours = 0
-                    .SpecialHours = 0
-                    .MilesHours = 0
-                    .BreakHours = 0
-                    .LeadWorkHours = 0
+                    .RegHours = 0
+                    .OTHours = 0
+                    .DTHours = 0
 
-                    .EmployeeId = C1FlexGrid2.Item(icounter, 0)
-                    .PayCodeId = C1FlexGrid2.Item(icounter, 4)
-                    .EmployeeId = m_EmployeeSubjectInfo
-                    .WCCode = C1FlexGrid2.Item(icounter, 5)
+                    .IdDescription = C1FlexGrid2.Item(icounter, 0)
+                    .TaxMethod = C1FlexGrid2.Item(icounter, 4)
 
                     ' Pay code 2 is stored as a negative amount. For example, 50.00 in the grid is
                     ' saved as -50.00.
                     If C1FlexGrid2.Item(icounter, 4) <> 2 Then
-                        .Amount = FormatNumber(C1FlexGrid2.Item(icounter, 3), 2)
+                        .TotalAmount = FormatNumber(C1FlexGrid2.Item(icounter, 3), 2)
                     Else
-                        .Amount = -1 * FormatNumber(C1FlexGrid2.Item(icounter, 3), 2)
+                        .TotalAmount = -1 * FormatNumber(C1FlexGrid2.Item(icounter, 3), 2)
                     End If
 
-                    .WCRate = m_EmployeeWCRate
+                    .WorkCompRate = m_EmployeeWCRate
 
-                    .JobNumber = ComboBox9.Text.ToUpper
-                    .Employee = ComboBox7.Text.ToUpper
-                    .Vender = ComboBox6.Text.ToUpper
+                    .StateCode = ComboBox9.Text.ToUpper
+                    .SUICode = ComboBox7.Text.ToUpper
+                    .StateOtherCode = ComboBox6.Text.ToUpper
 
                     If C1FlexGrid7.Item(0, 0) IsNot Nothing Then
 
-                        .PayCode = C1FlexGrid7.Item(0, 0)
+                        .IdLocal = C1FlexGrid7.Item(0, 0)
 
                     End If
                     If C1FlexGrid8.Item(0, 0) IsNot Nothing Then
-                        .WorkComp = C1FlexGrid8.Item(0, 0)
+                        .IdOtherLocal = C1FlexGrid8.Item(0, 0)
                     End If
 
-                    ' Miles here always come from row 1 of the hours grid, whatever row of this
+                    ' The department here always comes from row 1 of the hours grid, whatever row of this
                     ' grid is being saved.
                     If C1FlexGrid4.Item(1, 9) IsNot Nothing Then
                         If C1FlexGrid4.Item(1, 9) = 1 Or C1FlexGrid4.Item(1, 9).ToString = "VACATION" Or C1FlexGrid4.Item(1, 9).ToString.Trim.Length = 0 Then
                         Else
-                            .Miles = C1FlexGrid4.Item(1, 9)
+                            .DeptID = C1FlexGrid4.Item(1, 9)
                         End If
                     End If
 
@@ -348,7 +336,7 @@ Partial Class PR_GTNEntries
                         Dim p As Object = (From d In db.PR_EmployeeMiscDefault
                                  Where d.DedTypeID.Equals(lDedTypeID) And d.EmpID.Equals(C1FlexGrid6.Item(0, 1))).FirstOrDefault
                         If Not p Is Nothing Then
-                            p.DedMiscAmount = FormatNumber(C1FlexGrid3.Item(icounter, 4), 2)
+                            p.Balance = FormatNumber(C1FlexGrid3.Item(icounter, 4), 2)
                             db.SubmitChanges()
                         End If
                     End If

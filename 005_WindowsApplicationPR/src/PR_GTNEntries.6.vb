@@ -59,7 +59,9 @@ Partial Class PR_GTNEntries
 
             Select Case C1FlexGrid4(intRowIndex, 1)
 
-                Case 998232
+                ' The pay code is text ("TC", "REG"); the key is compared as text too, so a
+                ' code does not have to convert to a number.
+                Case "998232"
 
                     ' FormatNumber rounds to two decimals and returns text, which is stored back
                     ' as Single. For example, 7.456 hours becomes 7.46.

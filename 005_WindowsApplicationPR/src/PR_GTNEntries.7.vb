@@ -131,17 +131,20 @@ Partial Class PR_GTNEntries
                     nextPayType = objDBContext.PR_PayType.Where(Function(f) (f.IdDescription = strPaycode)).FirstOrDefault
                     If nextPayType Is Nothing = False Then
                         With nextPayType
-                            ' Column 18 holds the pay type's tax code for later use.
-                            C1FlexGrid4.Item(iRowLoop, 18) = .IdTaxCode ' a temp column not supposed to be displayed.
-                            If .IsSubjectNormal Then arrWages(0) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectOvertime Then arrWages(1) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectDoubletime Then arrWages(2) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectHoliday Then arrWages(3) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectPremiumA Then arrWages(4) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectPremiumB Then arrWages(5) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectPremiumC Then arrWages(6) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectPremiumD Then arrWages(7) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
-                            If .IsSubjectAllowance Is Nothing = False AndAlso .IsSubjectAllowance Then arrWages(8) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            ' Column 18 holds the pay type's tax flags for later use.
+                            C1FlexGrid4.Item(iRowLoop, 18) = .PayTypeFlagInfo ' a temp column not supposed to be displayed.
+                            ' The slots are the taxes in the order CalculateSubWagesForPreTaxDed
+                            ' gives them: federal, Medicare, social security, state other,
+                            ' unemployment, state, local, other local, family leave.
+                            If .FWT Then arrWages(0) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .MED Then arrWages(1) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .FICA Then arrWages(2) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .SDI Then arrWages(3) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .SUI Then arrWages(4) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .SWT Then arrWages(5) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .Local Then arrWages(6) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .OLocal Then arrWages(7) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
+                            If .FML Is Nothing = False AndAlso .FML Then arrWages(8) += ConvertCurrentToDouble(C1FlexGrid4.Item(iRowLoop, 7))
                         End With
                     End If
 

@@ -8,10 +8,11 @@ Partial Class PR_GTNEntries
 #Region "Functions"
     ''' <summary>
     ''' Folds each pre-tax deduction row's amount (column 3) into arrWages, one slot per tax in the
-    ''' order Tx1..Tx9 (slots 0..8). A taxable flag with a credit other than 2 adds the amount; a
-    ''' cleared flag with a credit of 2 subtracts it; any other pairing leaves the slot unchanged.
-    ''' For example, with 100 in column 3, Tx1 True and FedCredit 1 give arrWages(0) += 100, while
-    ''' Tx1 False and FedCredit 2 give arrWages(0) -= 100.
+    ''' order FWT, MED, FICA, SDI, SUI, SWT, Local, OLocal, FML (slots 0..8). A taxable flag with a
+    ''' handling (TaxMethod, column 4) other than 2 adds the amount; a cleared flag with a handling
+    ''' of 2 (taken from the pay) subtracts it; any other pairing leaves the slot unchanged. For
+    ''' example, with 100 in column 3, FWT True and TaxMethod 1 give arrWages(0) += 100, while FWT
+    ''' False and TaxMethod 2 give arrWages(0) -= 100.
     ''' </summary>
     Private Sub CalculateSubWagesForPreTaxDed(ByRef arrWages As Decimal())
         Try
@@ -22,7 +23,7 @@ Partial Class PR_GTNEntries
             Dim strDedDescription As String
             strDedDescription = String.Empty
             If C1FlexGrid2.Rows.Count > 1 Then
-                For i As Integer = C1FlexGrid2.Rows.Fixed To C1FlexGrid2.Rows.Count
+                For i As Integer = C1FlexGrid2.Rows.Fixed To C1FlexGrid2.Rows.Count - 1
                     strDedDescription = CStr(C1FlexGrid2(i, 0))
                     ' Column 0 holds the deduction id as text, and it is converted to Double to
                     ' compare with IdDescription.
@@ -31,79 +32,79 @@ Partial Class PR_GTNEntries
                         With objResult
                             ' The looked-up description and federal flag are written back into
                             ' columns 4 and 5 of the same row.
-                            C1FlexGrid2(i, 4) = .ResDescription
-                            C1FlexGrid2(i, 5) = .SubjectToFed
+                            C1FlexGrid2(i, 4) = .TaxMethod
+                            C1FlexGrid2(i, 5) = .FWT
 
-                            If .Tx1 Then
-                                If .FedCredit <> 2 Then
+                            If .FWT Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(0) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .FedCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(0) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
 
-                            If .Tx2 Then
-                                If .MedCredit <> 2 Then
+                            If .MED Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(1) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .MedCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(1) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
 
-                            If .Tx3 Then
-                                If .SsCredit <> 2 Then
+                            If .FICA Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(2) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .SsCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(2) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
 
-                            If .Tx4 Then
-                                If .SdiCredit <> 2 Then
+                            If .SDI Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(3) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .SdiCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(3) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
 
-                            If .Tx5 Then
-                                If .SuiCredit <> 2 Then
+                            If .SUI Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(4) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .SuiCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(4) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
 
-                            If .Tx6 Then
-                                If .StCredit <> 2 Then
+                            If .SWT Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(5) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .StCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(5) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
 
-                            If .Tx7 Then
-                                If .WfCredit <> 2 Then
+                            If .Local Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(6) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .WfCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(6) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
 
-                            If .Tx8 Then
-                                If .WdCredit <> 2 Then
+                            If .OLocal Then
+                                If .TaxMethod <> 2 Then
                                     arrWages(7) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
-                            ElseIf .WdCredit = 2 Then
+                            ElseIf .TaxMethod = 2 Then
                                 arrWages(7) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                             End If
                             ' Tx9 can be Nothing, and in that case slot 8 is left unchanged.
-                            If .Tx9 IsNot Nothing Then
-                                If .Tx9 Then
-                                    If .Tx9Credit <> 2 Then
+                            If .FML IsNot Nothing Then
+                                If .FML Then
+                                    If .TaxMethod <> 2 Then
                                         arrWages(8) += ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                     End If
-                                ElseIf .Tx9Credit = 2 Then
+                                ElseIf .TaxMethod = 2 Then
                                     arrWages(8) -= ConvertCurrentToDouble(CStr(C1FlexGrid2(i, 3)))
                                 End If
                             End If

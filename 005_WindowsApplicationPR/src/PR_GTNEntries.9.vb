@@ -160,7 +160,7 @@ Partial Friend Class PR_GTNEntries
         End If
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         Select Case (e.KeyCode)
             Case Keys.F5
                 PrevEmployee()

@@ -55,7 +55,7 @@ Partial Class PR_GTNEntries
         TextBox2.Text = "Y"
     End Sub
 
-    Private Sub PR_Entries_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PR_Entries_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = Utility.g_ProgramVisualStyle
         GetCheckingAccountList(ComboBox2)
         ' Mid is 1-based and returns an empty string when the module string is too short, so the

@@ -16,9 +16,10 @@ Public Class Company
     Public ReadOnly ConnectionString As String = "Data Source=" & Path.Combine(Folder, "CO1", "MyDatabase.sdf")
     Public ReadOnly Main As MainFormPR
 
-    Public Sub New()
+    ''' <param name="states">The customer's states, as the screens that pick an employee's state list them.</param>
+    Public Sub New(Optional ByVal states As String = "California,New York")
         Main = Module_Start.CreateMainForm({"CO1", ConnectionString, "0", Folder & Path.DirectorySeparatorChar, "2027-12-31",
-                                            Utility.g_strMainDefaultAmeVersion, "CUST1", "California,New York", "NNNNNNNNNNNNN", "Sample Company", "1"})
+                                            Utility.g_strMainDefaultAmeVersion, "CUST1", states, "NNNNNNNNNNNNN", "Sample Company", "1"})
         Module_Start.CreateCompanyDatabase(Main.m_strConnectionString)
         Module_Start.AddDefaultDescriptions(Main.m_strConnectionString)
         Main.Show()
@@ -37,6 +38,42 @@ Public Class Company
 
     Public Function Context() As MyDatabaseContext
         Return New MyDatabaseContext(ConnectionString)
+    End Function
+
+    Public Function Checks() As List(Of Main_CheckRegister)
+        Using db = Context()
+            Return db.Main_CheckRegister.ToList
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' A weekly, single employee as the employee screen saves one (federal, social security,
+    ''' Medicare and state income tax; hired this year), paid the pay type "Regular Pay" by the
+    ''' hour; the bank account other programs keep and the state's rates for 2026, which the
+    ''' entry screens ask for.
+    ''' </summary>
+    Public Function AddEmployee(ByVal empID As String, ByVal lastName As String, ByVal state As String, ByVal rate As Decimal, ByVal hours As Integer) As Long
+        Using db = Context()
+            If Not db.Main_CheckingAccounts.Any Then
+                db.Main_CheckingAccounts.InsertOnSubmit(New Main_CheckingAccounts With {.BankName = "First Bank", .AccountType = 1, .LastCheckNumber = 1000,
+                                                                                          .RoutingNumber = "011000015", .AccountNumber = "987654"})
+                db.PR_StateTaxes.InsertOnSubmit(New PR_StateTaxes With {.State = state, .Year = 2026, .PosID = 1, .Rate = 0})
+            End If
+            Dim address As New Main_AddressInfo With {.Address1 = "1 Main St", .Address2 = "", .City = "Erie", .State = state, .Zip = "16501", .Phone = "", .Email = ""}
+            Dim emp As New PR_EmployeeInfo With {.EmpID = empID, .FName = "Ann", .LName = lastName, .MInitial = "", .Main_AddressInfo = address,
+                .SSN = New WELSANOR.MainSecurityManager().StringEncrypt("123-456789", Module_MSG.g_MSGText), .EmpType = 0, .PayPeriod = 0,
+                .FederalMaritalStatus = 1, .StateMaritalStatus = 1, .FedExempt = 0, .StateExempt = 0, .FWT = True, .FICA = True, .MED = True,
+                .SWT = True, .FUTA = True, .SDI = False, .SUI = False, .Local = False, .OLocal = False, .WC = False, .EIC = False,
+                .XFWT = False, .XSWT = False, .XLocal = False, .XOLocal = False, .FML = False, .BoxW4Step2 = False, .FWTFixedAmount = 0,
+                .FWTType = 0, .FWTValue = 0, .SWTFixedAmount = 0, .SWTType = 0, .SWTValue = 0, .StateCode = state, .StateOtherCode = state,
+                .SUICode = state, .DateHired = New Date(2026, 1, 5), .DirectDeposit = False, .Field14b_1Code = "", .Field14b_2Code = "", .CreateDate = Now}
+            db.PR_EmployeeInfo.InsertOnSubmit(emp)
+            db.SubmitChanges()
+            db.PR_EmployeePayDefault.InsertOnSubmit(New PR_EmployeePayDefault With {.EmpID = emp.Id, .PayID = 1, .PayMethod = "0", .Rate = rate,
+                                                                                     .RegHours = hours * 60, .OTHours = 0, .DTHours = 0, .DeptID = 1, .CreateDate = Now})
+            db.SubmitChanges()
+            Return emp.Id
+        End Using
     End Function
 
     ''' <summary>Clicks the main window's ribbon button of this name, as a click on its view does.</summary>

@@ -21,7 +21,7 @@ Public Class JobsEmployeeTests
                               ElseIf TypeOf f Is PR_Employee AndAlso f.Tag Is Nothing Then
                                   f.Tag = "typed"
                                   Dim emp = DirectCast(f, PR_Employee)
-                                  emp.TextBox1.Text = "101"
+                                  emp.TextBox1.Text = "E101"
                                   emp.TextBox2.Text = "Ann"
                                   emp.TextBox4.Text = "Lee"
                                   emp.MaskedTextBox1.Text = "123456789"
@@ -45,7 +45,7 @@ Public Class JobsEmployeeTests
         Using db = co.Context()
             Dim e = db.PR_EmployeeInfo.Single
             id = e.Id
-            Assert.Equal("101", e.EmpID)
+            Assert.Equal("E101", e.EmpID)
             Assert.Equal("Lee", e.LName)
             Assert.Equal(CShort(1), e.PayPeriod)
             Assert.Equal("Fresno", e.Main_AddressInfo.City)

@@ -1,0 +1,57 @@
+Imports System.Windows.Forms
+Imports WindowsApplication_PR
+
+''' <summary>
+''' The payroll entry jobs of the main window: a check made gross-to-net, after the fact and
+''' net-to-gross, each saved with its pay lines and the taxes the calculation computes.
+''' </summary>
+<Collection("PR")>
+Public Class JobsEntryTests
+    Implements IDisposable
+
+    Private ReadOnly co As New Company("PA,CA")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        co.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GrossToNet_SavesTheCheckWithItsPayAndTheComputedTaxes()
+        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+        Company.Answering(Sub(f)
+                              If Company.AnswerYes(f) Then Return
+                              If TypeOf f Is PR_GTNEntries AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim gtn = DirectCast(f, PR_GTNEntries)
+                                  gtn.C1DateEdit1.Value = New Date(2026, 12, 11)
+                                  gtn.C1DateEdit2.Value = New Date(2026, 12, 5)
+                                  gtn.C1DateEdit3.Value = New Date(2026, 12, 11)
+                                  gtn.C1FlexGrid6(0, 1) = id
+                                  gtn.ComboBox4.SelectedIndex = 0
+                                  Company.Later(f, gtn.ActOk)
+                              ElseIf TypeOf f Is PR_GTNEntries AndAlso co.Checks.Any Then
+                                  f.Close()
+                              End If
+                          End Sub, Sub() co.Press("ActGTN"))
+
+        Using db = co.Context()
+            Dim check = db.Main_CheckRegister.Single
+            Assert.Equal(id, check.IdEmployee.Value)
+            Assert.Equal("1001", check.CheckNumber)
+            Assert.Equal(811.8D, check.CheckTotalAmount.Value)
+            Dim pay = db.PR_PayInformation.Single
+            Assert.Equal(check.Id, pay.PostID.Value)
+            Assert.Equal(1000D, pay.TotalAmount.Value)
+            Assert.Equal(2400, pay.RegHours.Value)
+            Dim taxes = db.PR_DeductionInformation.Where(Function(d) d.PostID = check.Id).ToDictionary(Function(d) d.IdDescription.Value, Function(d) d.Amount.Value)
+            ' Weekly, single, W-4 of 2020 or later: (52,000 - 8,600) on the annual table is
+            ' 4,201.50, 80.80 a week, to the dollar 81; 6.2% and 1.45%; Pennsylvania's 3.07%.
+            Assert.Equal(81D, taxes(PR_DeductionDefault._FederalWT))
+            Assert.Equal(62D, taxes(PR_DeductionDefault._SocialSecurity))
+            Assert.Equal(14.5D, taxes(PR_DeductionDefault._Medicare))
+            Assert.Equal(30.7D, taxes(PR_DeductionDefault._StateWT))
+            Assert.Equal("PA", db.PR_DeductionInformation.Single(Function(d) d.IdDescription = PR_DeductionDefault._StateWT).StateCode)
+            Assert.Equal(1001, db.Main_CheckingAccounts.Single.LastCheckNumber.Value)
+        End Using
+    End Sub
+End Class
