@@ -13,7 +13,9 @@ Partial Module Module_Main
     Friend listCompanyTypeFile As Object = New List(Of String)({"941", "943", "944"})
     Friend listCompanyEFTPSType As Object = New List(Of String)({"940", "941", "943", "944", "945"})
     Friend listCustomReportDescription As Object = New List(Of String)({"Employee", "Gross Wages", "Deductions", "Net Pay"})
-    Friend listATFHandlingMethod As Object = New List(Of String)({"Print Check", "Do Not Print Check"})
+    ' The after-the-fact entry's ways (PR_ATFEntriesNew.ComboBox1): taxes typed, social security and
+    ' Medicare worked out, the net check typed (the first deduction takes the gap), a previous check.
+    Friend listATFHandlingMethod As Object = New List(Of String)({"Enter Taxes", "Calculate Social Security and Medicare", "Default Net Check", "Previous Check"})
     ' States whose localities levy a payroll tax (local rates, local reports).
     Friend listStateWithLocalTax As Object = New StateLocalTaxList({"Alabama", "California", "Colorado", "Delaware", "Indiana", "Iowa", "Kansas", "Kentucky", "Maryland", "Michigan", "Missouri", "New Jersey", "New York", "Ohio", "Oregon", "Pennsylvania", "West Virginia"})
     ' The 53 states and territories of Form 940 Schedule A, in its order; the 940 screens keep

@@ -5,7 +5,7 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Friend Class PR_ATFEntriesNew
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub PR_ATFEntriesNew_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub PR_ATFEntriesNew_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Me.VisualStyle = g_ProgramVisualStyle
 

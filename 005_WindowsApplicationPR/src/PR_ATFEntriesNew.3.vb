@@ -48,7 +48,7 @@ Partial Class PR_ATFEntriesNew
         End If
     End Sub
 
-    Private Sub ActivitiesForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ActivitiesForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter moves focus to the next field, as Tab does.
             SendKeys.Send("{Tab}")

@@ -53,35 +53,35 @@ Partial Friend Class PR_ATFEntriesNew
             ' amount or a zero amount are skipped.
             For iRowIndex = C1FlexGrid2.Rows.Fixed To C1FlexGrid2.Rows.Count - 1
                 If C1FlexGrid2(iRowIndex, 0) IsNot Nothing AndAlso C1FlexGrid2(iRowIndex, 1) IsNot Nothing AndAlso C1FlexGrid2(iRowIndex, 1) <> 0 Then
-                    oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry}
+                    oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry, .Main_CheckRegister = oNewCheck}
 
-                    oMainEntry.DeductionCost = FormatNumber(C1FlexGrid2(iRowIndex, 1), 2)
+                    oMainEntry.Amount = FormatNumber(C1FlexGrid2(iRowIndex, 1), 2)
                     '----------------DK/ACC---------------------------
                     Select Case C1FlexGrid2(iRowIndex, 0)
                         ' Codes 22 and 23 set flags that the pay-line loops read later. This loop
                         ' must therefore run before those loops.
                         Case 20
-                            oMainEntry.DkckAccountNumber = ComboBox9.Text
+                            oMainEntry.StateCode = ComboBox9.Text
                         Case 21
-                            oMainEntry.WtAccountNumber = ComboBox6.Text
+                            oMainEntry.StateCode = ComboBox6.Text
                         Case 22
-                            oMainEntry.OnCallAccountNumber = ComboBox9.Text
-                            oMainEntry.OnCallIdSubject = C1FlexGrid7(0, 0)
+                            oMainEntry.StateCode = ComboBox9.Text
+                            oMainEntry.LocalID = C1FlexGrid7(0, 0)
                             bPassViolationDKCK = True
                         Case 23
-                            oMainEntry.ClAccountNumber = ComboBox9.Text
-                            oMainEntry.ClIdSubject = C1FlexGrid8(0, 0)
+                            oMainEntry.StateCode = ComboBox9.Text
+                            oMainEntry.LocalID = C1FlexGrid8(0, 0)
                             bPassViolationWTCL = True
                         Case Else
                             ' For any other code, the WT account is set only for this exact
                             ' display text and combo selection.
                             If C1FlexGrid2.GetDataDisplay(iRowIndex, 0).ToString = "5503 WT PAYROLL TAXES" AndAlso ComboBox6.Text = "5501 COMP" Then
-                                oMainEntry.WtAccountNumber = ComboBox6.Text
+                                oMainEntry.StateCode = ComboBox6.Text
                             End If
                     End Select
                     '----------------END OF DK/ACC--------------------
 
-                    oMainEntry.DeductCode = C1FlexGrid2(iRowIndex, 0)
+                    oMainEntry.IdDescription = C1FlexGrid2(iRowIndex, 0)
 
                     db.PR_DeductionInformation.InsertOnSubmit(oMainEntry)
                 End If
@@ -91,18 +91,18 @@ Partial Friend Class PR_ATFEntriesNew
             For iRowIndex = C1FlexGrid4.Rows.Fixed To C1FlexGrid4.Rows.Count - 1
 
                 If C1FlexGrid4(iRowIndex, 0) IsNot Nothing AndAlso C1FlexGrid4(iRowIndex, 1) IsNot Nothing AndAlso C1FlexGrid4(iRowIndex, 1) <> 0 Then
-                    oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry}
+                    oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry, .Main_CheckRegister = oNewCheck}
 
-                    oMainEntry.DeductionCost = FormatNumber(C1FlexGrid4(iRowIndex, 1), 2)
+                    oMainEntry.Amount = FormatNumber(C1FlexGrid4(iRowIndex, 1), 2)
                     '----------------DK/ACC---------------------------
 
                     If C1FlexGrid4.GetDataDisplay(iRowIndex, 0).ToString = "5503 WT PAYROLL TAXES" AndAlso ComboBox6.Text = "5501 COMP" Then
-                        oMainEntry.WtAccountNumber = ComboBox6.Text
+                        oMainEntry.StateCode = ComboBox6.Text
                     End If
 
                     '----------------END OF DK/ACC--------------------
 
-                    oMainEntry.DeductCode = C1FlexGrid4(iRowIndex, 0)
+                    oMainEntry.IdDescription = C1FlexGrid4(iRowIndex, 0)
 
                     db.PR_DeductionInformation.InsertOnSubmit(oMainEntry)
                 End If
@@ -114,7 +114,7 @@ Partial Friend Class PR_ATFEntriesNew
             For iRowIndex = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1
 
                 If C1FlexGrid1(iRowIndex, 0) IsNot Nothing AndAlso C1FlexGrid1(iRowIndex, 9) IsNot Nothing AndAlso C1FlexGrid1(iRowIndex, 9) <> 0 Then
-                    oPrEntry = New PR_PayInformation With {.PostID = idPrMainEntry}
+                    oPrEntry = New PR_PayInformation With {.PostID = idPrMainEntry, .Main_CheckRegister = oNewCheck}
 
                     With oPrEntry
                         lPreviousMethod = C1FlexGrid1(iRowIndex, 0)
@@ -122,87 +122,77 @@ Partial Friend Class PR_ATFEntriesNew
                         ' Pay codes 5, 7 and 9 also write a deduction row with the same code and
                         ' the amount from column 9.
                         If lPreviousMethod = 5 Or lPreviousMethod = 7 Or lPreviousMethod = 9 Then
-                            oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry}
-                            oMainEntry.DeductionCost = FormatNumber(C1FlexGrid1(iRowIndex, 9), 2)
-                            oMainEntry.DeductCode = lPreviousMethod
+                            oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry, .Main_CheckRegister = oNewCheck}
+                            oMainEntry.Amount = FormatNumber(C1FlexGrid1(iRowIndex, 9), 2)
+                            oMainEntry.IdDescription = lPreviousMethod
 
                             db.PR_DeductionInformation.InsertOnSubmit(oMainEntry)
                         End If
 
                         ' These fields are zeroed first, and the grid columns below overwrite only
                         ' the ones that hold a value.
-                        .RegularHoursWorked = 0
-                        .RegularPay = True
-                        .PayCode = lPreviousMethod
+                        .RegHours = 0
+                        .PayType = True
+                        .IdDescription = lPreviousMethod
                         .Rate = 0
-                        .RegularRate = 0
-                        .RegularAdjustments = 0
-                        .VacationHoursWorked = 0
-                        .VacationAdjustments = 0
-                        .SickHoursWorked = 0
-                        .SickAdjustments = 0
-                        .PersonalDaysWorked = 0
-                        .PersonalAdjustments = 0
-                        .HolidayHoursWorked = 0
-                        .HolidayAdjustments = 0
 
                         If C1FlexGrid1(iRowIndex, 1) IsNot Nothing Then
-                            .RegularRate = FormatNumber(C1FlexGrid1(iRowIndex, 1), 2)
+                            .Rate = FormatNumber(C1FlexGrid1(iRowIndex, 1), 2)
                         End If
 
                         ' Blank cells are skipped, so the rate is left unset rather than converted
                         ' from an empty string.
                         If C1FlexGrid1(iRowIndex, 5) IsNot Nothing AndAlso C1FlexGrid1(iRowIndex, 5).ToString.Length > 0 Then
-                            .VacationRate = ConvertRateHoursToMinutes(C1FlexGrid1(iRowIndex, 5).ToString)
+                            .RegHours = ConvertRateHoursToMinutes(C1FlexGrid1(iRowIndex, 5).ToString)
                         End If
 
                         If C1FlexGrid1(iRowIndex, 6) IsNot Nothing AndAlso C1FlexGrid1(iRowIndex, 6).ToString.Length > 0 Then
-                            .SickRate = ConvertRateHoursToMinutes(C1FlexGrid1(iRowIndex, 6).ToString)
+                            .OTHours = ConvertRateHoursToMinutes(C1FlexGrid1(iRowIndex, 6).ToString)
                         End If
 
                         If C1FlexGrid1(iRowIndex, 7) IsNot Nothing AndAlso C1FlexGrid1(iRowIndex, 7).ToString.Length > 0 Then
-                            .PersonalRate = ConvertRateHoursToMinutes(C1FlexGrid1(iRowIndex, 7).ToString)
+                            .DTHours = ConvertRateHoursToMinutes(C1FlexGrid1(iRowIndex, 7).ToString)
                         End If
 
                         If C1FlexGrid1(iRowIndex, 2) IsNot Nothing Then
-                            .VacationLeaveHourlyCost = FormatNumber(C1FlexGrid1(iRowIndex, 2), 2)
+                            .RegAmount = FormatNumber(C1FlexGrid1(iRowIndex, 2), 2)
                         End If
 
                         If C1FlexGrid1(iRowIndex, 3) IsNot Nothing Then
-                            .SickLeaveHourlyCost = FormatNumber(C1FlexGrid1(iRowIndex, 3), 2)
+                            .OTAmount = FormatNumber(C1FlexGrid1(iRowIndex, 3), 2)
                         End If
 
                         If C1FlexGrid1(iRowIndex, 4) IsNot Nothing Then
-                            .PersonalLeaveHourlyCost = FormatNumber(C1FlexGrid1(iRowIndex, 4), 2)
+                            .DTAmount = FormatNumber(C1FlexGrid1(iRowIndex, 4), 2)
                         End If
 
-                        .TotalCostEmployeeperPayCode = FormatNumber(C1FlexGrid1(iRowIndex, 9), 2)
+                        .TotalAmount = FormatNumber(C1FlexGrid1(iRowIndex, 9), 2)
 
                         ' An empty column 10 falls back to the employee's WC rate.
                         If IsNothing(C1FlexGrid1(iRowIndex, 10)) Then
-                            .WCCode16 = m_EmployeeWCRate
+                            .WorkCompRate = m_EmployeeWCRate
                         Else
-                            .WCCode16 = C1FlexGrid1(iRowIndex, 10)
+                            .WorkCompRate = C1FlexGrid1(iRowIndex, 10)
                         End If
 
                         If C1FlexGrid1(iRowIndex, 11) IsNot Nothing Then
                             ' "WT" and "Non Billable" are stored as 1; any other value is stored
                             ' as entered.
                             If C1FlexGrid1(iRowIndex, 11).ToString = "WT" Or C1FlexGrid1(iRowIndex, 11).ToString = "Non Billable" Then
-                                .PRTotalAmount = 1
+                                .PCNumber = 1
                             Else
-                                .PRTotalAmount = C1FlexGrid1(iRowIndex, 11)
+                                .PCNumber = C1FlexGrid1(iRowIndex, 11)
                             End If
                         End If
 
                         If ComboBox9.Text.Length > 0 Then
-                            .DkCkAccountNumber = ComboBox9.Text
+                            .StateCode = ComboBox9.Text
                         End If
                         If ComboBox6.Text.Length > 0 Then
-                            .WTAccountNumber = ComboBox6.Text
+                            .StateOtherCode = ComboBox6.Text
                         End If
                         If ComboBox7.Text.Length > 0 Then
-                            .COMPtransfer = ComboBox7.Text
+                            .SUICode = ComboBox7.Text
                         End If
                         ' The subject id is copied when the display reads "NO SUBJECT" or "NONE"
                         ' in any case, or when a code 22 deduction was entered. The same applies
@@ -210,23 +200,21 @@ Partial Friend Class PR_ATFEntriesNew
                         If C1FlexGrid7(0, 0) IsNot Nothing Then
                             sCheckNumber = UCase(C1FlexGrid7.GetDataDisplay(0, 0).ToString)
                             If sCheckNumber = "NO SUBJECT" OrElse sCheckNumber = "NONE" Then
-                                .OnCallIdSubject = C1FlexGrid7(0, 0)
+                                .IdLocal = C1FlexGrid7(0, 0)
                             ElseIf bPassViolationDKCK Then
-                                .OnCallIdSubject = C1FlexGrid7(0, 0)
+                                .IdLocal = C1FlexGrid7(0, 0)
                             End If
                         End If
 
                         If C1FlexGrid8(0, 0) IsNot Nothing Then
                             sCheckNumber = UCase(C1FlexGrid8.GetDataDisplay(0, 0).ToString)
                             If sCheckNumber = "NO SUBJECT" OrElse sCheckNumber = "NONE" Then
-                                .CLIdSubject = C1FlexGrid8(0, 0)
+                                .IdOtherLocal = C1FlexGrid8(0, 0)
                             ElseIf bPassViolationWTCL Then
-                                .CLIdSubject = C1FlexGrid8(0, 0)
+                                .IdOtherLocal = C1FlexGrid8(0, 0)
                             End If
                         End If
 
-                        .IdEmployeeInfo = m_EmployeeSubjectInfo
-                        .SickAndVacationRollover = 0
                     End With
 
                     db.PR_PayInformation.InsertOnSubmit(oPrEntry)
@@ -234,79 +222,68 @@ Partial Friend Class PR_ATFEntriesNew
 
             Next
 
-            ' Column 2 drives three things. ReverseHours is column 2 minus 1. A value of 2 also
+            ' Column 2 drives three things. TaxMethod is column 2 minus 1. A value of 2 also
             ' writes a deduction row, and a value of 3 makes the amount negative.
             For iRowIndex = C1FlexGrid3.Rows.Fixed To C1FlexGrid3.Rows.Count - 1
                 If C1FlexGrid3(iRowIndex, 0) IsNot Nothing AndAlso C1FlexGrid3(iRowIndex, 1) IsNot Nothing AndAlso C1FlexGrid3(iRowIndex, 1) <> 0 Then
-                    oPrEntry = New PR_PayInformation With {.PostID = idPrMainEntry}
+                    oPrEntry = New PR_PayInformation With {.PostID = idPrMainEntry, .Main_CheckRegister = oNewCheck}
 
                     With oPrEntry
                         lPreviousMethod = C1FlexGrid3(iRowIndex, 0)
 
-                        .RegularPay = False
-                        .PayCode = lPreviousMethod
+                        .PayType = False
+                        .IdDescription = lPreviousMethod
 
-                        .ReverseHours = C1FlexGrid3(iRowIndex, 2) - 1
+                        .TaxMethod = C1FlexGrid3(iRowIndex, 2) - 1
 
                         If C1FlexGrid3(iRowIndex, 2) = 2 Then
-                            oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry}
+                            oMainEntry = New PR_DeductionInformation With {.PostID = idPrMainEntry, .Main_CheckRegister = oNewCheck}
 
-                            oMainEntry.DeductionCost = FormatNumber(C1FlexGrid3(iRowIndex, 1), 2)
-                            oMainEntry.DeductCode = lPreviousMethod
+                            oMainEntry.Amount = FormatNumber(C1FlexGrid3(iRowIndex, 1), 2)
+                            oMainEntry.IdDescription = lPreviousMethod
 
                             db.PR_DeductionInformation.InsertOnSubmit(oMainEntry)
                         End If
 
-                        .RegularHoursWorked = 0
-                        .RegularRate = 0
-                        .RegularAdjustments = 0
-                        .VacationHoursWorked = 0
-                        .VacationAdjustments = 0
-                        .SickHoursWorked = 0
-                        .SickAdjustments = 0
-                        .PersonalDaysWorked = 0
-                        .PersonalAdjustments = 0
-                        .HolidayHoursWorked = 0
+                        .RegHours = 0
 
                         If C1FlexGrid3(iRowIndex, 2) = 3 Then
                             ' The sign comes from column 2, not from the entered amount. For
                             ' example, 125.50 or -125.50 is stored as -125.50 when column 2 is 3,
                             ' and as 125.50 otherwise.
-                            .PRTotalAmount = FormatNumber(Math.Abs(C1FlexGrid3(iRowIndex, 1)) * -1, 2)
+                            .TotalAmount = FormatNumber(Math.Abs(C1FlexGrid3(iRowIndex, 1)) * -1, 2)
                         Else
-                            .PRTotalAmount = FormatNumber(Math.Abs(C1FlexGrid3(iRowIndex, 1)), 2)
+                            .TotalAmount = FormatNumber(Math.Abs(C1FlexGrid3(iRowIndex, 1)), 2)
                         End If
-                        .WCCode16 = m_EmployeeWCRate
+                        .WorkCompRate = m_EmployeeWCRate
 
                         If ComboBox9.Text.Length > 0 Then
-                            .DkCkAccountNumber = ComboBox9.Text
+                            .StateCode = ComboBox9.Text
                         End If
                         If ComboBox6.Text.Length > 0 Then
-                            .WTAccountNumber = ComboBox6.Text
+                            .StateOtherCode = ComboBox6.Text
                         End If
                         If ComboBox7.Text.Length > 0 Then
-                            .COMPtransfer = ComboBox7.Text
+                            .SUICode = ComboBox7.Text
                         End If
                         If C1FlexGrid7(0, 0) IsNot Nothing Then
                             sMessageText = UCase(C1FlexGrid7.GetDataDisplay(0, 0).ToString)
                             If sMessageText = "NO SUBJECT" OrElse sMessageText = "NONE" Then
-                                .OnCallIdSubject = C1FlexGrid7(0, 0)
+                                .IdLocal = C1FlexGrid7(0, 0)
                             ElseIf bPassViolationDKCK Then
-                                .OnCallIdSubject = C1FlexGrid7(0, 0)
+                                .IdLocal = C1FlexGrid7(0, 0)
                             End If
                         End If
 
                         If C1FlexGrid8(0, 0) IsNot Nothing Then
                             sMessageText = UCase(C1FlexGrid8.GetDataDisplay(0, 0).ToString)
                             If sMessageText = "NO SUBJECT" OrElse sMessageText = "NONE" Then
-                                .CLIdSubject = C1FlexGrid8(0, 0)
+                                .IdOtherLocal = C1FlexGrid8(0, 0)
                             ElseIf bPassViolationWTCL Then
-                                .CLIdSubject = C1FlexGrid8(0, 0)
+                                .IdOtherLocal = C1FlexGrid8(0, 0)
                             End If
                         End If
 
-                        .IdEmployeeInfo = m_EmployeeSubjectInfo
-                        .SickAndVacationRollover = 0
                     End With
 
                     db.PR_PayInformation.InsertOnSubmit(oPrEntry)

@@ -34,20 +34,20 @@ Partial Class PR_ATFEntriesNew
 
                 If IsNothing(payTypeInfo) = False Then
 
-                    If CBool(payTypeInfo.GROSS) Then
+                    If CBool(payTypeInfo.FICA) Then
 
                         ' Column 9 holds the row total written by CalculatePayTypeEntries.
                         arrWages(0) += ConvertCurrentToDouble(C1FlexGrid1(intRow, 9))
 
                     End If
 
-                    If CBool(payTypeInfo.Federal) Then
+                    If CBool(payTypeInfo.MED) Then
 
                         arrWages(1) += ConvertCurrentToDouble(C1FlexGrid1(intRow, 9))
 
                     End If
 
-                    If CBool(payTypeInfo.Social) Then
+                    If CBool(payTypeInfo.SDI) Then
 
                         arrWages(2) += ConvertCurrentToDouble(C1FlexGrid1(intRow, 9))
 
@@ -89,39 +89,41 @@ Partial Class PR_ATFEntriesNew
 
                     If IsNothing(preTaxTypeInfo) = False Then
 
-                        If CBool(preTaxTypeInfo.GROSS) Then
-                            ' A flagged deduction adds its amount unless its EffectGross is 2. An
-                            ' unflagged one subtracts only when EffectGross is 2. Example: an
-                            ' unflagged 50.00 with EffectGross 2 lowers slot 0 by 50.00, and a
-                            ' flagged one with EffectGross 2 leaves it unchanged. The Federal and
-                            ' Social blocks below follow the same rule.
-                            If preTaxTypeInfo.EffectGross <> 2 Then
+                        If CBool(preTaxTypeInfo.FICA) Then
+                            ' The slots are the wages subject to social security (0), Medicare (1)
+                            ' and the state's other tax (2), which CalculateFICATaxes reads. A
+                            ' flagged deduction adds its amount unless its handling (TaxMethod) is
+                            ' 2, taken from the pay; an unflagged one subtracts only then. Example:
+                            ' an unflagged 50.00 with TaxMethod 2 lowers slot 0 by 50.00, and a
+                            ' flagged one with TaxMethod 2 leaves it unchanged. The Medicare and
+                            ' state-other blocks below follow the same rule.
+                            If preTaxTypeInfo.TaxMethod <> 2 Then
                                 arrWages(0) += ConvertCurrentToDouble(C1FlexGrid3(intRow, 1))
                             End If
                         Else
-                            If preTaxTypeInfo.EffectGross = 2 Then
+                            If preTaxTypeInfo.TaxMethod = 2 Then
                                 arrWages(0) -= ConvertCurrentToDouble(C1FlexGrid3(intRow, 1))
                             End If
 
                         End If
 
-                        If CBool(preTaxTypeInfo.Federal) Then
-                            If preTaxTypeInfo.EffectFed <> 2 Then
+                        If CBool(preTaxTypeInfo.MED) Then
+                            If preTaxTypeInfo.TaxMethod <> 2 Then
                                 arrWages(1) += ConvertCurrentToDouble(C1FlexGrid3(intRow, 1))
                             End If
                         Else
-                            If preTaxTypeInfo.EffectFed = 2 Then
+                            If preTaxTypeInfo.TaxMethod = 2 Then
                                 arrWages(1) -= ConvertCurrentToDouble(C1FlexGrid3(intRow, 1))
                             End If
 
                         End If
 
-                        If CBool(preTaxTypeInfo.Social) Then
-                            If preTaxTypeInfo.EffectSoc <> 2 Then
+                        If CBool(preTaxTypeInfo.SDI) Then
+                            If preTaxTypeInfo.TaxMethod <> 2 Then
                                 arrWages(2) += ConvertCurrentToDouble(C1FlexGrid3(intRow, 1))
                             End If
                         Else
-                            If preTaxTypeInfo.EffectSoc = 2 Then
+                            If preTaxTypeInfo.TaxMethod = 2 Then
                                 arrWages(2) -= ConvertCurrentToDouble(C1FlexGrid3(intRow, 1))
                             End If
 

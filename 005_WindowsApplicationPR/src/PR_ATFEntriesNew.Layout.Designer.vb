@@ -1,6 +1,7 @@
 Partial Class PR_ATFEntriesNew
     ' Layout of the form: its code names these controls but no layout creates them, so each is
-    ' laid out in a plain grid, in name order, with the command buttons along the bottom.
+    ' laid out in a plain grid, in name order, with the command buttons along the bottom; the
+    ' grids have the columns the code reads (the employee and locality grids a single data row).
 
     Private Sub InitializeComponent()
         Me.ActCancel = New C1.Win.C1Input.C1Button()
@@ -71,27 +72,41 @@ Partial Class PR_ATFEntriesNew
         Me.pnlFields.Controls.Add(Me.C1DateEdit3)
         Me.C1FlexGrid1.Name = "C1FlexGrid1"
         Me.C1FlexGrid1.SetBounds(10, 38, 640, 200)
+        Me.C1FlexGrid1.ColumnInfo = "12,0,0,0,0,70,Columns:0{Caption:""Pay Type"";Width:140;}" & vbTab & "1{Caption:""Rate"";}" & vbTab & "2{Caption:""Regular"";}" & vbTab & "3{Caption:""Overtime"";}" & vbTab & "4{Caption:""Other"";}" & vbTab & "5{Caption:""Hours"";}" & vbTab & "6{Caption:""OT Hours"";}" & vbTab & "7{Caption:""Other Hours"";}" & vbTab & "8{Visible:False;}" & vbTab & "9{Caption:""Total"";}" & vbTab & "10{Caption:""WC Rate"";}" & vbTab & "11{Caption:""Billing"";}"
         Me.pnlFields.Controls.Add(Me.C1FlexGrid1)
         Me.C1FlexGrid2.Name = "C1FlexGrid2"
         Me.C1FlexGrid2.SetBounds(10, 246, 640, 200)
+        Me.C1FlexGrid2.ColumnInfo = "2,0,0,0,0,140,Columns:0{Caption:""Tax"";}" & vbTab & "1{Caption:""Amount"";}"
         Me.pnlFields.Controls.Add(Me.C1FlexGrid2)
         Me.C1FlexGrid3.Name = "C1FlexGrid3"
         Me.C1FlexGrid3.SetBounds(10, 454, 640, 200)
+        Me.C1FlexGrid3.ColumnInfo = "3,0,0,0,0,140,Columns:0{Caption:""Pre-Tax Deduction"";}" & vbTab & "1{Caption:""Amount"";}" & vbTab & "2{Caption:""Handling"";}"
         Me.pnlFields.Controls.Add(Me.C1FlexGrid3)
         Me.C1FlexGrid4.Name = "C1FlexGrid4"
         Me.C1FlexGrid4.SetBounds(10, 662, 640, 200)
+        Me.C1FlexGrid4.ColumnInfo = "2,0,0,0,0,140,Columns:0{Caption:""Misc. Deduction"";}" & vbTab & "1{Caption:""Amount"";}"
         Me.pnlFields.Controls.Add(Me.C1FlexGrid4)
         Me.C1FlexGrid5.Name = "C1FlexGrid5"
         Me.C1FlexGrid5.SetBounds(10, 870, 640, 200)
+        Me.C1FlexGrid5.ColumnInfo = "2,0,0,0,0,140,Columns:0{Visible:False;}" & vbTab & "1{Caption:""Previous Check"";Width:300;}"
         Me.pnlFields.Controls.Add(Me.C1FlexGrid5)
         Me.C1FlexGrid6.Name = "C1FlexGrid6"
         Me.C1FlexGrid6.SetBounds(10, 1078, 640, 200)
+        Me.C1FlexGrid6.ColumnInfo = "3,0,0,0,0,200,Columns:0{Visible:False;}" & vbTab & "1{Caption:""Employee"";}" & vbTab & "2{Caption:""Employee ID"";}"
+        Me.C1FlexGrid6.Rows.Fixed = 0
+        Me.C1FlexGrid6.Rows.Count = 1
         Me.pnlFields.Controls.Add(Me.C1FlexGrid6)
         Me.C1FlexGrid7.Name = "C1FlexGrid7"
         Me.C1FlexGrid7.SetBounds(10, 1286, 640, 200)
+        Me.C1FlexGrid7.ColumnInfo = "1,0,0,0,0,140,Columns:0{Caption:""Local"";}"
+        Me.C1FlexGrid7.Rows.Fixed = 0
+        Me.C1FlexGrid7.Rows.Count = 1
         Me.pnlFields.Controls.Add(Me.C1FlexGrid7)
         Me.C1FlexGrid8.Name = "C1FlexGrid8"
         Me.C1FlexGrid8.SetBounds(10, 1494, 640, 200)
+        Me.C1FlexGrid8.ColumnInfo = "1,0,0,0,0,140,Columns:0{Caption:""Other Local"";}"
+        Me.C1FlexGrid8.Rows.Fixed = 0
+        Me.C1FlexGrid8.Rows.Count = 1
         Me.pnlFields.Controls.Add(Me.C1FlexGrid8)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.SetBounds(10, 1702, 150, 22)

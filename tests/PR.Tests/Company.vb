@@ -126,10 +126,24 @@ Public Class Company
         f.BeginInvoke(New Action(AddressOf button.PerformClick))
     End Sub
 
+    ''' <summary>Types text into a grid cell through the grid's editor, as the user does (the edit events follow).</summary>
+    Public Shared Sub Type(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+        Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Assert.True(CBool(GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("StartEditing", flags).Invoke(grid, {row, col, text, False})))
+        GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("FinishEditing", flags).Invoke(grid, {False})
+    End Sub
+
     ''' <summary>Answers Yes to the program's question window.</summary>
     Public Shared Function AnswerYes(ByVal f As Form) As Boolean
-        If f.GetType.Name <> "ErrorForm" Then Return False
-        Dim yes = f.Controls.Find("ActOK", True).OfType(Of Button).Single
+        Dim yes As Button
+        If f.GetType.Name = "ErrorForm" Then
+            yes = f.Controls.Find("ActOK", True).OfType(Of Button).Single
+        ElseIf f.GetType.Name = "MessageBoxForm" Then
+            yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+            If yes Is Nothing Then Return False
+        Else
+            Return False
+        End If
         Later(f, yes)
         Return True
     End Function

@@ -54,4 +54,36 @@ Public Class JobsEntryTests
             Assert.Equal(1001, db.Main_CheckingAccounts.Single.LastCheckNumber.Value)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AfterTheFact_SavesThePayTypedAndWorksOutSocialSecurityAndMedicare()
+        Dim id = co.AddEmployee("102", "Park", "PA", 20D, 40)
+        Company.Answering(Sub(f)
+                              If Company.AnswerYes(f) Then Return
+                              If TypeOf f Is PR_ATFEntriesNew AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim atf = DirectCast(f, PR_ATFEntriesNew)
+                                  atf.C1DateEdit1.Value = New Date(2026, 12, 11)
+                                  atf.C1FlexGrid6(0, 1) = id
+                                  atf.C1FlexGrid1.Rows.Add()
+                                  Company.Type(atf.C1FlexGrid1, 1, 0, "1")
+                                  Company.Type(atf.C1FlexGrid1, 1, 2, "500.00")
+                                  atf.ComboBox1.SelectedIndex = 1
+                                  Company.Later(f, atf.ActOk)
+                              ElseIf TypeOf f Is PR_ATFEntriesNew AndAlso co.Checks.Any Then
+                                  f.Close()
+                              End If
+                          End Sub, Sub() co.Press("ActATF"))
+
+        Using db = co.Context()
+            Dim check = db.Main_CheckRegister.Single
+            Assert.Equal(id, check.IdEmployee.Value)
+            Assert.Equal(CShort(PR_TypeEntries._ATF), check.PrEntryMethod.Value)
+            Assert.Equal(461.75D, check.CheckTotalAmount.Value)
+            Assert.Equal(500D, db.PR_PayInformation.Single(Function(p) p.PostID = check.Id).TotalAmount.Value)
+            Dim taxes = db.PR_DeductionInformation.Where(Function(d) d.PostID = check.Id).ToDictionary(Function(d) d.IdDescription.Value, Function(d) d.Amount.Value)
+            Assert.Equal(31D, taxes(PR_DeductionDefault._SocialSecurity))
+            Assert.Equal(7.25D, taxes(PR_DeductionDefault._Medicare))
+        End Using
+    End Sub
 End Class
