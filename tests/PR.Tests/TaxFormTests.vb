@@ -93,4 +93,39 @@ Public Class TaxFormTests
                                  End Sub, Sub() co.Press(co.FederalTab, FederalButton(button)))
         Assert.Equal({screen}, opened.ToArray)
     End Sub
+    ''' <summary>The tax returns of the payroll program: the federal ones and those of the states.</summary>
+    Private Shared Function TaxReturns() As IEnumerable(Of Type)
+        Return GetType(MainFormPR).Assembly.GetTypes.Where(Function(t) GetType(Form).IsAssignableFrom(t) AndAlso
+            Text.RegularExpressions.Regex.IsMatch(t.Name, "^(PR_94[0-4]|PR_W[23]|PR_109[69]|(?!PR)[A-Z]{2}_|MODES$)") AndAlso
+            t.GetProperty("ActCancel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing)
+    End Function
+
+    <Fact>
+    Public Sub EveryReturnsExitButtonClosesIt()
+        Utility.g_Year = 2024
+        Utility.g_Quarter = 2
+        Utility.g_strState = "California"
+        Dim open As New List(Of String)
+        For Each t In TaxReturns()
+            Dim frm = DirectCast(Activator.CreateInstance(t, True), Form)
+            ' Shown without waiting, so only the button's own handler can close it.
+            TaxFormCompany.Answering(Sub(f)
+                                     End Sub, Sub()
+                                                  ' A return whose figures cannot be had still opens.
+                                                  Try
+                                                      frm.Show()
+                                                      Application.DoEvents()
+                                                  Catch ex As Exception
+                                                  End Try
+                                                  Dim exitButton = DirectCast(t.GetProperty("ActCancel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(frm), Button)
+                                                  exitButton.PerformClick()
+                                                  Application.DoEvents()
+                                              End Sub)
+            If frm.Visible AndAlso Not frm.IsDisposed Then
+                open.Add(t.Name)
+                frm.Dispose()
+            End If
+        Next
+        Assert.Empty(open)
+    End Sub
 End Class
