@@ -3,7 +3,7 @@ Imports C1.Win.C1FlexGrid
 Partial Class PR_NTGEntries
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub PR_NTGEntries_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PR_NTGEntries_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         VisualStyle = g_ProgramVisualStyle
 
         ' Slots 0 to 8 must exist before the summary is built, because
@@ -266,7 +266,7 @@ Partial Class PR_NTGEntries
         C1FlexGrid5.Rows(iCtr).Style = myStyle
     End Sub
 
-    Private Sub ActivitiesForm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub ActivitiesForm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter moves focus to the next control, the same as Tab.
             SendKeys.Send("{TAB}")

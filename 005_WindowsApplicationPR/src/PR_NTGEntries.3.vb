@@ -49,29 +49,30 @@ Partial Class PR_NTGEntries
                     If C1FlexGrid5.Item(i, 6) <> 0 Then
                         Dim dr As New PR_DeductionInformation
                         dr.PostID = int_id
-                        dr.DeductionPay = FormatNumber(C1FlexGrid5.Item(i, 6), 2)
-                        dr.DeductionRunsID = C1FlexGrid5.Item(i, 5)
+                        dr.Main_CheckRegister = rc
+                        dr.Amount = FormatNumber(C1FlexGrid5.Item(i, 6), 2)
+                        dr.IdDescription = CLng(C1FlexGrid5.Item(i, 5))
                         ' Codes 20 to 23 decide which of the form's text fields go into the
                         ' deduction row. Any other code stores only the amount and the code.
                         Select Case C1FlexGrid5.Item(i, 5)
                             Case 20
-                                dr.DeductionVendor = ComboBox9.Text.ToUpper
+                                dr.StateCode = ComboBox9.Text.ToUpper
                             Case 21
-                                dr.DeductionInsurance = ComboBox6.Text.ToUpper
-                                Select Case dr.DeductionInsurance
+                                dr.StateCode = ComboBox6.Text.ToUpper
+                                Select Case dr.StateCode
                                     Case "AUTO-PPO", "PPO"
-                                        dr.CheckNumber = TextBox3.Text & ""
+                                        dr.AddCode = TextBox3.Text & ""
                                 End Select
 
                             Case 22
-                                dr.DeductionBank = ComboBox9.Text.ToUpper
+                                dr.StateCode = ComboBox9.Text.ToUpper
                                 If Not C1FlexGrid7.Item(0, 0) Is Nothing Then
-                                    dr.DeductionVendor = C1FlexGrid7.Item(0, 0)
+                                    dr.LocalID = CLng(C1FlexGrid7.Item(0, 0))
                                 End If
                             Case 23
-                                dr.DeductionBank = ComboBox9.Text.ToUpper
+                                dr.StateCode = ComboBox9.Text.ToUpper
                                 If Not C1FlexGrid8.Item(0, 0) Is Nothing Then
-                                    dr.DeductionVendor = C1FlexGrid8.Item(0, 0)
+                                    dr.LocalID = CLng(C1FlexGrid8.Item(0, 0))
                                 End If
                         End Select
                         dbc.PR_DeductionInformation.InsertOnSubmit(dr)
@@ -83,49 +84,40 @@ Partial Class PR_NTGEntries
             For i As Integer = C1FlexGrid4.Rows.Fixed To C1FlexGrid4.Rows.Count - 1
                 Dim ri As New PR_PayInformation
                 ri.PostID = int_id
+                ri.Main_CheckRegister = rc
                 ri.TaxMethod = 0
                 ri.PayType = 1
                 With ri
                     ' These pay columns start at zero, so a column not set from the grid is stored
                     ' as 0.
-                    .Pay00Regular = 0
-                    .Pay01Overtime = 0
-                    .Pay02Vacation = 0
-                    .Pay03Sick = 0
-                    .Pay04WorkersComp = 0
-                    .Pay05Premium = 0
-                    .Pay06Holiday = 0
-                    .Pay07Misc = 0
-                    .Pay08JuryDuty = 0
-                    .Pay09Retroactive = 0
-                    .PayTypeLine = C1FlexGrid4.Item(i, 0)
-                    .EmployeeSubjectInfo = m_EmployeeSubjectInfo
-                    .EmployeeSubjectCdeNo = C1FlexGrid4.Item(i, 18)
-                    .Pay15MedicalPaid = 0
+                    .RegHours = 0
+                    .OTHours = 0
+                    .DTHours = 0
+                    .IdDescription = CLng(C1FlexGrid4.Item(i, 0))
+                    .PTFlagInfo = CInt(Val(C1FlexGrid4.Item(i, 18)))
 
                     If Not IsNothing(C1FlexGrid4.Item(i, 2)) Then
-                        .EmployeeSubjectID = C1FlexGrid4.Item(i, 2)
-                        .CheckNumber = C1FlexGrid4.Item(i, 2)
+                        .Rate = CSng(C1FlexGrid4.Item(i, 2))
                     End If
 
                     If Not (C1FlexGrid4.Item(i, 3) Is Nothing) Then
                         If C1FlexGrid4.Item(i, 3).ToString.Length > 0 Then
-                            .HourlyRate = ConvertRateHoursToMinutes(C1FlexGrid4.Item(i, 3).ToString)
-                            .HourlyRateAmount = FormatNumber(Val(C1FlexGrid4.Item(i, 15)), 2)
+                            .RegHours = ConvertRateHoursToMinutes(C1FlexGrid4.Item(i, 3).ToString)
+                            .RegAmount = FormatNumber(Val(C1FlexGrid4.Item(i, 15)), 2)
                         End If
                     End If
 
-                    If Not IsNothing(C1FlexGrid4.Item(i, 6)) Then .Pay09Retroactive = C1FlexGrid4.Item(i, 6)
-                    If Not IsNothing(C1FlexGrid4.Item(i, 7)) Then .Pay15MedicalPaid = FormatNumber(C1FlexGrid4.Item(i, 7), 2)
-                    If Not IsNothing(C1FlexGrid4.Item(i, 8)) Then .Pay20NonTax = C1FlexGrid4.Item(i, 8)
-                    If Not IsNothing(C1FlexGrid4.Item(i, 9)) Then .Pay21NonTaxVendorInsurance = C1FlexGrid4.Item(i, 9)
+                    If Not IsNothing(C1FlexGrid4.Item(i, 6)) Then .PCNumber = CSng(C1FlexGrid4.Item(i, 6))
+                    If Not IsNothing(C1FlexGrid4.Item(i, 7)) Then .TotalAmount = FormatNumber(C1FlexGrid4.Item(i, 7), 2)
+                    If Not IsNothing(C1FlexGrid4.Item(i, 8)) Then .WorkCompRate = CSng(C1FlexGrid4.Item(i, 8))
+                    If Not IsNothing(C1FlexGrid4.Item(i, 9)) Then .DeptID = CLng(C1FlexGrid4.Item(i, 9))
 
-                    .PayCheckType = ComboBox9.Text.ToUpper
-                    .PayTitle = ComboBox6.Text.ToUpper
-                    .PayAddress = ComboBox7.Text.ToUpper
+                    .StateCode = ComboBox9.Text.ToUpper
+                    .StateOtherCode = ComboBox6.Text.ToUpper
+                    .SUICode = ComboBox7.Text.ToUpper
 
-                    If Not C1FlexGrid7.Item(0, 0) Is Nothing Then .PayCity = C1FlexGrid7.Item(0, 0)
-                    If Not C1FlexGrid8.Item(0, 0) Is Nothing Then .PayState = C1FlexGrid8.Item(0, 0)
+                    If Not C1FlexGrid7.Item(0, 0) Is Nothing Then .IdLocal = CLng(C1FlexGrid7.Item(0, 0))
+                    If Not C1FlexGrid8.Item(0, 0) Is Nothing Then .IdOtherLocal = CLng(C1FlexGrid8.Item(0, 0))
 
                 End With
                 dbc.PR_PayInformation.InsertOnSubmit(ri)

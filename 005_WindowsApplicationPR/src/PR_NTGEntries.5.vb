@@ -321,7 +321,9 @@ Partial Class PR_NTGEntries
 
         'Get the total work hrs except for sick, vacation, holiday
         For intRow = 1 To C1FlexGrid4.Rows.Count - 1
-            Select Case C1FlexGrid4(intRow, 0)
+            ' The pay type is compared as text, so a pay type id does not have to convert to
+            ' these codes.
+            Select Case CStr(C1FlexGrid4(intRow, 0))
                 Case "HOL", "SK", "V"
                 Case Else
                     ' Val gives 0 for text that does not start with a number, so a blank or

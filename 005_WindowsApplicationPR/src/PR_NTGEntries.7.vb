@@ -29,7 +29,7 @@ Partial Friend Class PR_NTGEntries
             End If
         Loop
     End Sub
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub NewCheck()

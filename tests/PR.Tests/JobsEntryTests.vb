@@ -86,4 +86,35 @@ Public Class JobsEntryTests
             Assert.Equal(7.25D, taxes(PR_DeductionDefault._Medicare))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub NetToGross_FindsTheGrossWhoseTaxesLeaveTheNetTyped()
+        Dim id = co.AddEmployee("103", "Cruz", "PA", 25D, 40)
+        Company.Answering(Sub(f)
+                              If Company.AnswerYes(f) Then Return
+                              If TypeOf f Is PR_NTGEntries AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim ntg = DirectCast(f, PR_NTGEntries)
+                                  ntg.c1DateEdit1.Value = New Date(2026, 12, 11)
+                                  ntg.C1FlexGrid6(0, 1) = id
+                                  ntg.ComboBox4.SelectedIndex = 0
+                                  ntg.TextBox2.Text = "811.80"
+                                  Company.Later(f, ntg.ActOk)
+                              ElseIf TypeOf f Is PR_NTGEntries AndAlso co.Checks.Any Then
+                                  f.Close()
+                              End If
+                          End Sub, Sub() co.Press("ActNTG"))
+
+        Using db = co.Context()
+            Dim check = db.Main_CheckRegister.Single
+            Assert.Equal(CShort(PR_TypeEntries._NTG), check.PrEntryMethod.Value)
+            Assert.Equal(811.8D, check.CheckTotalAmount.Value)
+            Dim gross = db.PR_PayInformation.Where(Function(p) p.PostID = check.Id).Sum(Function(p) p.TotalAmount.Value)
+            Dim taxes = db.PR_DeductionInformation.Where(Function(d) d.PostID = check.Id).ToDictionary(Function(d) d.IdDescription.Value, Function(d) d.Amount.Value)
+            Assert.Equal(811.8D, gross - taxes.Values.Sum)
+            Assert.Equal(Math.Round(gross * 0.062D, 2), taxes(PR_DeductionDefault._SocialSecurity))
+            Assert.Equal(Math.Round(gross * 0.0145D, 2), taxes(PR_DeductionDefault._Medicare))
+            Assert.True(taxes(PR_DeductionDefault._FederalWT) > 0)
+        End Using
+    End Sub
 End Class
