@@ -29,7 +29,7 @@ Partial Module Module_Calculation
                                                                 Not x.target.CheckVoid AndAlso
                                                                              x.target.CheckType.Equals(2) And x.targetDed.StateCode = strState And
                                                                               x.targetDed.PostID = x.target.Id And x.targetDed.IdDescription = DeductionId) _
-                                      .Sum(Function(x) x.targetDed.Amount)
+                                      .Sum(Function(x) x.targetDed.Amount).GetValueOrDefault
 
             End Using
 

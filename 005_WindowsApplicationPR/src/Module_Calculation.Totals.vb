@@ -13,6 +13,15 @@ Partial Module Module_Calculation
                Select p
     End Function
 
+    ' A context that reads without tracking loads no links by itself: the pay lines come with their
+    ' check and its employee.
+    Private Function PayLineLoadOptions() As System.Data.Linq.DataLoadOptions
+        Dim options As New System.Data.Linq.DataLoadOptions
+        options.LoadWith(Of PR_PayInformation)(Function(p) p.Main_CheckRegister)
+        options.LoadWith(Of Main_CheckRegister)(Function(c) c.PR_EmployeeInfo)
+        Return options
+    End Function
+
     Private Function PayTypeFlags(ByVal db As MyDatabaseContext) As Dictionary(Of Long, PR_PayType)
         Dim result As New Dictionary(Of Long, PR_PayType)
         For Each t In db.PR_PayType
@@ -53,6 +62,7 @@ Partial Module Module_Calculation
         Try
             Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ObjectTrackingEnabled = False
+                db.LoadOptions = PayLineLoadOptions()
                 Dim flags = PayTypeFlags(db)
                 Dim total As Decimal = 0
                 For Each line In PayrollPayLines(db, datFirstDay, datLastDay).ToList
@@ -104,6 +114,7 @@ Partial Module Module_Calculation
             Dim datYearStart As New Date(datFirstDay.Year, 1, 1)
             Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ObjectTrackingEnabled = False
+                db.LoadOptions = PayLineLoadOptions()
                 Dim flags = PayTypeFlags(db)
                 Dim earlierFUTA As New Dictionary(Of Long, Decimal)
                 Dim earlierSUI As New Dictionary(Of Long, Decimal)
@@ -394,6 +405,7 @@ Partial Module Module_Calculation
             Dim datYearStart As New Date(datFirstDay.Year, 1, 1)
             Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ObjectTrackingEnabled = False
+                db.LoadOptions = PayLineLoadOptions()
                 Dim flags = PayTypeFlags(db)
                 Dim lines = PayrollPayLines(db, datYearStart, datLastDay).ToList
                 Dim byEmployee = From line In lines
