@@ -170,6 +170,20 @@ Public Class TaxFormCompany
         End Try
     End Function
 
+    ''' <summary>The text of the named boxes of a form, as it shows them.</summary>
+    Public Shared Function Shown(ByVal form As Form, ByVal ParamArray names() As String) As String()
+        Return names.Select(Function(n) Named(form, n).Text).ToArray
+    End Function
+
+    ''' <summary>Clicks one of a form's buttons (ActPrint, ActCancel...).</summary>
+    Public Shared Sub Click(ByVal form As Form, ByVal button As String)
+        DirectCast(Named(form, button), Button).PerformClick()
+    End Sub
+
+    Private Shared Function Named(ByVal form As Form, ByVal name As String) As Control
+        Return DirectCast(form.GetType.GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(form), Control)
+    End Function
+
     Public Function Context() As MyDatabaseContext
         Return New MyDatabaseContext(ConnectionString)
     End Function

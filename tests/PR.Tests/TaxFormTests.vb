@@ -60,6 +60,56 @@ Public Class TaxFormTests
         Assert.Contains("Sample Payroll Co", text)
     End Sub
 
+    <Fact>
+    Public Sub Form943_TotalsTheFarmWorkersWagesAndTaxes_AndPrintsThem()
+        PayMonthly(co.AddEmployee("1", "Chen", "CA", PR_EmployeeType._943), 2024, 1000D)
+        ' A worker reported on the 941 is not on the farm workers' return.
+        PayMonthly(co.AddEmployee("2", "Rivera", "CA"), 2024, 3000D)
+        co.ChoosePeriod(co.FederalTab, 2024, 4)
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of PR_943_24)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox9", "TextBox10", "TextBox11", "TextBox12", "TextBox15", "TextBox16")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, FederalButton(6)))
+
+        ' Social security wages and tax (12.4%), Medicare wages and tax (2.9%), federal income tax
+        ' withheld, total taxes.
+        Assert.Equal({"12,000.00", "1,488.00", "12,000.00", "348.00", "1,200.00", "3,036.00"}, shown)
+        ' The return prints the cents in their own box.
+        Assert.Contains("3,036", text)
+        Assert.Contains("1,488", text)
+        Assert.Contains("Sample Payroll Co", text)
+    End Sub
+
+    ''' <summary>
+    ''' The social security wage base of each year: a farm worker paid 230,000 in the year has
+    ''' social security wages up to the year's base, Medicare wages on all of it and additional
+    ''' Medicare wages above 200,000.
+    ''' </summary>
+    <Theory>
+    <InlineData(2021, "142,800.00", "17,707.20")>
+    <InlineData(2024, "168,600.00", "20,906.40")>
+    <InlineData(2025, "176,100.00", "21,836.40")>
+    Public Sub SocialSecurityWagesStopAtTheYearsWageBase(ByVal year As Integer, ByVal wageBase As String, ByVal tax As String)
+        Dim worker = co.AddEmployee("1", "Chen", "CA", PR_EmployeeType._943)
+        co.AddCheck(worker, New Date(year, 3, 15), 150000D, "CA")
+        co.AddCheck(worker, New Date(year, 9, 15), 80000D, "CA")
+        co.ChoosePeriod(co.FederalTab, year, 4)
+
+        Dim shown As String() = Nothing
+        TaxFormCompany.Answering(Sub(f)
+                                     shown = TaxFormCompany.Shown(f, "TextBox9", "TextBox10", "TextBox11", "TextBox12", "TextBox13", "TextBox14")
+                                     f.BeginInvoke(Sub() TaxFormCompany.Click(f, "ActCancel"))
+                                 End Sub, Sub() co.Press(co.FederalTab, FederalButton(6)))
+
+        Assert.Equal({wageBase, tax, "230,000.00", "6,670.00", "30,000.00", "270.00"}, shown)
+    End Sub
+
     ''' <summary>Which screen a federal button opens for a year (and quarter): each year has its own version of the return.</summary>
     <Theory>
     <InlineData(3, 2021, 4, "PR_940_20")>
