@@ -439,7 +439,9 @@ namespace WindowsApplication_GL.Business_Layer
 
         public List<ReportAccountActivityTable> readAccountActivityEntries(ReportOptions options)
         {
-            return readPostings(options).Select(p => new ReportAccountActivityTable
+            // The account activity options name one account, in startAccountNumber.
+            float endAccount = options.endAccountNumber == 0 ? options.startAccountNumber : options.endAccountNumber;
+            return readPostings(options.startDate, options.endDate, options.startAccountNumber, endAccount).Select(p => new ReportAccountActivityTable
             {
                 accountNumber = p.accountNumber,
                 accountName = p.accountName,

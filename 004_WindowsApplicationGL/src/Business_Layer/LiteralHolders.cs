@@ -399,7 +399,7 @@ namespace WindowsApplication_GL
 
         public static class Navigation
         {
-            public const string REPORT_NEW = "New";
+            public const string REPORT_NEW = "Screen Preview";               // what frmReportPL12MonthNew prints
         }
 
         public static class Messages

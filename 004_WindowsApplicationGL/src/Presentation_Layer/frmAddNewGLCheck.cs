@@ -393,7 +393,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // startMonthInt + 1 stays within 1..12 here because 12 is handled above. A setup
                 // value outside 1..11 makes GetStartOfFinancialYear throw, and a non-numeric one
                 // makes Int32.Parse throw first.
-                startDate = GetStartOfFinancialYear(dateTime, startMonthInt + 1);
+                startDate = GetStartOfFinancialYear(dateTime, startMonthInt % 12 + 1);
             }
 
             // Start and end account numbers are the same, so the range covers exactly one account.

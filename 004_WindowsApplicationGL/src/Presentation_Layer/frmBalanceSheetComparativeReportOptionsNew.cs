@@ -213,22 +213,24 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private string getTheOptionsChosen()
         {
+            // The reports frmReportBalanceSheetComparativeNew prints, '|'-separated; the third
+            // year is asked for by an item containing "2014".
             string opt = string.Empty;
-            opt = "";
+            opt = "Balance Sheet";
 
             if (chkBoxPrintSupportingSchedule.Checked)
             {
-                opt += "SupportingSchedule";
+                opt += "|Supporting Schedule";
             }
 
             if (chkBoxInclude3rdYear.Checked)
             {
-                opt += "FixYear";
+                opt += "|2014";
             }
 
             if (chkBoxPrintCoverSheet.Checked)
             {
-                opt += "PrintCoverSheet";
+                opt += "|Report Cover Sheet";
             }
 
             return opt;

@@ -261,7 +261,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // 6 and an end date of 15 Mar 2023 give a start month of 7, and the start date
                 // becomes 1 Jul 2022.
                 int iMonth = Int32.Parse(glSetup.businessYearEnd);
-                DateTime startOfYear = GetStartOfFinancialYear(options.endDate.Value, iMonth + 1);
+                DateTime startOfYear = GetStartOfFinancialYear(options.endDate.Value, iMonth % 12 + 1);
                 options.startDate = startOfYear;
             }
             // This must follow the start-date assignment above, because the query reads

@@ -209,18 +209,18 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             string str = string.Empty;
 
-            // Option string format: "V;" followed by one "|n|Label" block for each ticked box.
-            // With both boxes ticked it is "V;|1|Cover Sheet|2|Disclaimer Letter".
-            optionsChosen = "V;";
+            // The codes frmReportBudgetComparativeIncomeStatementNew reads, '|'-separated: P the
+            // statement, C the cover sheet, L the disclaimer letter. Both boxes ticked give "P|C|L".
+            optionsChosen = "P";
 
             if (chkBoxPrintCoverSheet.Checked == true)
             {
-                optionsChosen = (optionsChosen + "|1|Cover Sheet");
+                optionsChosen = (optionsChosen + "|C");
             }
 
             if (chkBoxPrintDisclaimerLetter.Checked == true)
             {
-                optionsChosen = (optionsChosen + "|2|Disclaimer Letter");
+                optionsChosen = (optionsChosen + "|L");
             }
 
             return optionsChosen;
@@ -287,7 +287,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     else
                     {
                         //Year End Close.
-                        if (glSetup.businessYearEnd.Equals("Dec"))
+                        if (glSetup.businessYearEnd.Equals("12"))
                         {
                             // With a December year end, a valid range must start and end in the
                             // same calendar year.
@@ -304,7 +304,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         }
                         else
                         {
-                            // Any setting other than "Dec" is read as the number of the month the
+                            // Any setting other than "12" is read as the number of the month the
                             // fiscal year ends in. Int32.Parse throws if it is not a number.
                             int bizFinancialMonth = Int32.Parse(glSetup.businessYearEnd);
 
@@ -446,7 +446,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Year End Close Section
             int year = DateTime.Today.Year;
 
-            if (glSetup.businessYearEnd == "Dec")
+            if (glSetup.businessYearEnd == "12")
             {
                 if (userOptions.endDate.Value.Year == year)
                 {
@@ -512,13 +512,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             DateTime beginDateParam = convertToDateTime(dateStarting);
             DateTime endDateParam = convertToDateTime(dateEnding);
 
-            if (!glSetup.businessYearEnd.Equals("Dec"))
+            if (!glSetup.businessYearEnd.Equals("12"))
             {
                 int bizFinancialMonth = Int32.Parse(glSetup.businessYearEnd);
                 // For a non-December year end, the budget query starts at the first day of the
                 // fiscal year. The fiscal year starts the month after the configured end month.
                 // This gives year-to-date budget figures.
-                DateTime outerStart = GetStartOfFinancialYear(beginDateParam, (bizFinancialMonth + 1));
+                DateTime outerStart = GetStartOfFinancialYear(beginDateParam, bizFinancialMonth % 12 + 1);
 
                 beginDateParam = outerStart;
             }

@@ -92,17 +92,17 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             string optionsChosen = string.Empty;
 
-            // Every options string starts with this key, and later flags are appended with a
-            // leading bar, such as "AsOfDate= |PrintCoverSheet=1|Disclaimer=1".
-            optionsChosen = "AsOfDate= " ;
+            // The reports frmReportCashFlowStament prints, '|'-separated, such as
+            // "Cash flow Statement|Cover Sheet|Disclaimer Letter".
+            optionsChosen = "Cash flow Statement" ;
 
             if (chkBoxPrintCoverSheet.Checked)
             {
-                optionsChosen = optionsChosen + "|PrintCoverSheet=1";
+                optionsChosen = optionsChosen + "|Cover Sheet";
             }
             if (chkBoxPrintDisclaimerLetter.Checked)
             {
-                optionsChosen = optionsChosen + "|Disclaimer=1";
+                optionsChosen = optionsChosen + "|Disclaimer Letter";
             }
 
             return optionsChosen;

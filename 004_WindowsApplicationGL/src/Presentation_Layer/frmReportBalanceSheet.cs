@@ -538,7 +538,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // month 7; March is before July, so the start is 2022-07-01 and year is 2022. The
                 // parsed value must lie in 0..11, or GetStartOfFinancialYear throws
                 // ArgumentException.
-                DateTime currentStartDate = GetStartOfFinancialYear(options.endDate.Value, monthFYStarts+1);
+                DateTime currentStartDate = GetStartOfFinancialYear(options.endDate.Value, monthFYStarts % 12 + 1);
                 options.startDate = currentStartDate;
                 year = currentStartDate.Year;
             }

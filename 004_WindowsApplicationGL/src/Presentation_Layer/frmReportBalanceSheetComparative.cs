@@ -365,7 +365,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // GetStartOfFinancialYear throws ArgumentException when the resulting month is
                 // outside 1 to 12.
                 int startOfYear = int.Parse(glSetup.businessYearEnd);
-                DateTime startDate = GetStartOfFinancialYear(options.endDate.Value, startOfYear + 1);
+                DateTime startDate = GetStartOfFinancialYear(options.endDate.Value, startOfYear % 12 + 1);
 
                 options.startDate = startDate;
 

@@ -442,7 +442,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int idxEndOfYear = int.Parse(glSetup.businessYearEnd);
                 // Example: businessYearEnd "5" gives start month 6. An end date of 2023-03-31 then
                 // gives 2023-06-01, which moves back to 2022-06-01 because March is before June.
-                DateTime startFiscalYearDate = GetStartOfFinancialYear(options.endDate.Value, idxEndOfYear + 1);
+                DateTime startFiscalYearDate = GetStartOfFinancialYear(options.endDate.Value, idxEndOfYear % 12 + 1);
                 options.startDate = startFiscalYearDate;
             }
 

@@ -555,7 +555,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // The fiscal year starts the month after the year end month; for example a year
                 // end of 6 and an end date of 15 March 2021 gives a start of 1 July 2020. A year
                 // end of 12 is handled above because month 13 would throw.
-                DateTime startDate = GetStartOfFinancialYear(options.endDate.Value, month + 1);
+                DateTime startDate = GetStartOfFinancialYear(options.endDate.Value, month % 12 + 1);
                 options.startDate = startDate;
                
                 year = startDate.Year;

@@ -298,7 +298,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             int month= int.Parse(glSetUp.businessYearEnd);
             if (glSetUp.yearlyBudgets)
             {
-                DateTime start = GetStartOfFinancialYear(options.startDate.Value, month + 1);
+                DateTime start = GetStartOfFinancialYear(options.startDate.Value, month % 12 + 1);
 
                 amount = getBudgetAmtByYear(coa.id, start.Year, numOfMonths);
             }
@@ -355,7 +355,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             int month = int.Parse(glSetUp.businessYearEnd);
             if (glSetUp.yearlyBudgets)
             {
-                DateTime start = GetStartOfFinancialYear(options.startDate.Value, month + 1);
+                DateTime start = GetStartOfFinancialYear(options.startDate.Value, month % 12 + 1);
 
                 foreach (ChartOfAccountsTable acct in masterAccounts)
                 {

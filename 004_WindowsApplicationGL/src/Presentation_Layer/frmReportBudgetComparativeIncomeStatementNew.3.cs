@@ -59,7 +59,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // The financial year starts in the month after businessYearEnd. A year end of 6
                 // means the year starts in month 7. This assumes businessYearEnd is a month number
                 // held as text; int.Parse throws if it is not numeric.
-                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd + 1);
+                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd % 12 + 1);
                 ytdOptions.startDate = finStartDate;
 
                 actualBudgetMonths = ((options.endDate.Value.Year - options.startDate.Value.Year) * 12) + options.endDate.Value.Month - options.startDate.Value.Month + 1;
@@ -275,7 +275,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int bizYearEnd = int.Parse(glSetUp.businessYearEnd);
-                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd + 1);
+                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd % 12 + 1);
 
                 masterBalance = getOpeningBalancesFromMaster(begInventory.idChartOfAccounts, finStartDate.Year, options.idDept);
                 // The fiscal counterpart of the January test: a period starting on day 1 of the
@@ -397,7 +397,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 ytdBudgetMonths = GetNumOfMonthsFiscal(glSetUp.businessYearEnd, options.endDate.Value.Month);
                 int bizYearEnd = int.Parse(glSetUp.businessYearEnd);
-                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd + 1);
+                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd % 12 + 1);
                 // With yearly budgets on a fiscal year, the period budget is read from the
                 // financial year start; otherwise it is read from the period start.
                 if (glSetUp.yearlyBudgets)
@@ -418,7 +418,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int bizYearEnd = int.Parse(glSetUp.businessYearEnd);
-                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd + 1);
+                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd % 12 + 1);
                 ytdOptions.startDate = finStartDate;
             }
             ytdOptions.endDate = options.endDate;            
@@ -438,7 +438,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int bizYearEnd = int.Parse(glSetUp.businessYearEnd);
-                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd + 1);
+                DateTime finStartDate = GetStartOfFinancialYear(options.startDate.Value, bizYearEnd % 12 + 1);
                 ytdBegInvAmt = getOpeningBalancesFromMaster(invRelatedAccount.id, finStartDate.Year, options.idDept);
             }
 

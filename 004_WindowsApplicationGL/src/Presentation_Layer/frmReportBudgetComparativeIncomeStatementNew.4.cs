@@ -57,7 +57,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Passing byEnd + 1 gives the month after the business year end as the financial
                 // year start; with a year end of 6 the year starts in month 7, taken relative to
                 // the end date.
-                DateTime finYearStartDate = GetStartOfFinancialYear(options.endDate.Value, byEnd + 1);
+                DateTime finYearStartDate = GetStartOfFinancialYear(options.endDate.Value, byEnd % 12 + 1);
                 ytdStarts = getOpeningBalancesFromMaster(mainInvenCOA.id, finYearStartDate.Year, options.idDept);
             }
 

@@ -345,7 +345,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int endYear = int.Parse(glSetUp.businessYearEnd);
                 // With a year end of "6" and a start date of 2023-03-15, this passes month 7 and
                 // returns 2022-07-01.
-                DateTime date = GetStartOfFinancialYear(options.startDate.Value, endYear + 1);
+                DateTime date = GetStartOfFinancialYear(options.startDate.Value, endYear % 12 + 1);
                 acctOptions.startDate = date;
             }
 

@@ -704,7 +704,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // parse as 0 to 11. Example: "6" starts the year in July. A non-number makes
                 // int.Parse throw, and 12 gives month 13, which throws.
                 int businessYear = int.Parse(glSetup.businessYearEnd);
-                DateTime dt = GetStartOfFinancialYear(options.endDate.Value, (businessYear + 1));
+                DateTime dt = GetStartOfFinancialYear(options.endDate.Value, businessYear % 12 + 1);   //the month after a December year end is January
                 ldtDate = dt;
             }
 

@@ -121,7 +121,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // avoids this. A non-numeric value makes int.Parse throw FormatException. Example:
                 // a year end of "6" gives start month 7, so a start date of 15 March 2024 gives a
                 // financial year that opens 1 July 2023.
-                var startOfFinancialYear = GetStartOfFinancialYear(options.startDate.Value, year + 1);
+                var startOfFinancialYear = GetStartOfFinancialYear(options.startDate.Value, year % 12 + 1);
                 newOptions.startDate = startOfFinancialYear;
             }            
             
@@ -291,7 +291,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int year = int.Parse(glSetUp.businessYearEnd);
-                var startOfFinancialYear = GetStartOfFinancialYear(options.startDate.Value, year + 1);
+                var startOfFinancialYear = GetStartOfFinancialYear(options.startDate.Value, year % 12 + 1);
 
                 StartDate = startOfFinancialYear;
 

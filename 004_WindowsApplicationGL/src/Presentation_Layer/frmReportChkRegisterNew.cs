@@ -115,7 +115,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // businessYearEnd holds the month the fiscal year ends, so the year starts the
                 // month after. A year end of 6 with a start date of 3/15/2024 gives 7/1/2023. A
                 // year end of 12 passes 13 and throws ArgumentException.
-                DateTime newStart = GetStartOfFinancialYear(options.startDate.Value, startMonth + 1);
+                DateTime newStart = GetStartOfFinancialYear(options.startDate.Value, startMonth % 12 + 1);
 
                 Newoptions.startDate = newStart;
             }
@@ -375,7 +375,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 int startMonth = int.Parse(glSetUp.businessYearEnd);
 
-                DateTime newStart = GetStartOfFinancialYear(options.startDate.Value, startMonth + 1);
+                DateTime newStart = GetStartOfFinancialYear(options.startDate.Value, startMonth % 12 + 1);
 
                 startDate = newStart;
 

@@ -413,7 +413,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // For a mid-year start, the start of the financial year is found from the user's
                 // start date. With yearEndMonth 6 and a start date of 15 March 2023, the year
                 // starts on 1 July 2022.
-                DateTime newStartDate = GetStartOfFinancialYear(options.startDate.Value, (check + 1));
+                DateTime newStartDate = GetStartOfFinancialYear(options.startDate.Value, check % 12 + 1);
                 DateTime newEndDate = newStartDate.AddYears(1).AddDays(-1);
                 newOptions.startDate = newStartDate;
                 newOptions.endDate = options.endDate;
@@ -993,7 +993,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             DateTime? begOfYearDate = null;
 
             if (check == 12) begOfYearDate = new DateTime(userOptions.startDate.Value.Year, 1, 1);
-            else begOfYearDate = GetStartOfFinancialYear(userOptions.startDate.Value, (check + 1));
+            else begOfYearDate = GetStartOfFinancialYear(userOptions.startDate.Value, check % 12 + 1);
 
             List<ReportData> chartOfAccountsEnteries = new List<ReportData>();
             decimal accountYearToDateTotals = 0;
@@ -1071,7 +1071,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             DateTime? begOfYearDate = null;
 
             if (check == 12) begOfYearDate = new DateTime(userOptions.startDate.Value.Year, 1, 1);
-            else begOfYearDate = GetStartOfFinancialYear(userOptions.startDate.Value, (check + 1));
+            else begOfYearDate = GetStartOfFinancialYear(userOptions.startDate.Value, check % 12 + 1);
             foreach (ChartOfAccountsTable chartOfAccount in chartOfAccounts)
             {
                 accountsFound = chartOfAccountsEnteries.FindAll(i => i.accountNumber == chartOfAccount.accountNumber);

@@ -520,7 +520,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
 				// With a year end of 6 and a start date of 2023-03-15, the fiscal year starts on
 				// 2022-07-01, so entries from that date on are fetched to build the opening
 				// balance.
-				DateTime startOfFinancialYear = GetStartOfFinancialYear(options.startDate.Value, yearEnd + 1);
+				DateTime startOfFinancialYear = GetStartOfFinancialYear(options.startDate.Value, yearEnd % 12 + 1);
 				userOptionsAdjusted.startDate = startOfFinancialYear;
 				userOptionsAdjusted.endDate = options.endDate;
 				userOptionsAdjusted.startAccountNumber = options.startAccountNumber;
@@ -1080,7 +1080,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
 
 			// A year end of 12 means the fiscal year starts on January 1; any other month N means
 			// it starts on the first of month N+1, in the current or previous calendar year.
-			if (yearEnd == 12) firstDay = new DateTime(userOptions.startDate.Value.Year, 1, 1); else firstDay = GetStartOfFinancialYear(userOptions.startDate.Value, yearEnd + 1);
+			if (yearEnd == 12) firstDay = new DateTime(userOptions.startDate.Value.Year, 1, 1); else firstDay = GetStartOfFinancialYear(userOptions.startDate.Value, yearEnd % 12 + 1);
 			List<ReportData> glStartOfTime = new List<ReportData>();
 
 			decimal totalDollars = 0;
@@ -1164,7 +1164,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
 			int yearEnd = int.Parse(yearEndMonth);
 			DateTime? firstDay = null;
 
-			if (yearEnd == 12) firstDay = new DateTime(userOptions.startDate.Value.Year, 1, 1); else firstDay = GetStartOfFinancialYear(userOptions.startDate.Value, yearEnd + 1);
+			if (yearEnd == 12) firstDay = new DateTime(userOptions.startDate.Value.Year, 1, 1); else firstDay = GetStartOfFinancialYear(userOptions.startDate.Value, yearEnd % 12 + 1);
 
 			for (int i = 0; i < gl.Count; i++) {
 				begBalConvert = setBegBalEntry(gl[i], firstDay.Value, userOptions, glEntriesSinceBOY);

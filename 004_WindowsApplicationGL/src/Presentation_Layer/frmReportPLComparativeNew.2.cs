@@ -49,7 +49,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // The fiscal year starts the month after the year-end month, so a year-end of 6
                 // passes 7 as the start month.
-                DateTime startFisYear = GetStartOfFinancialYear((DateTime)options.startDate, buzYearEnd + 1);
+                DateTime startFisYear = GetStartOfFinancialYear((DateTime)options.startDate, buzYearEnd % 12 + 1);
                 // When the requested start is exactly the fiscal year start, the prior-year range
                 // is built from the requested end date moved back one year.
                 if (startFisYear == (DateTime)options.startDate)
@@ -59,7 +59,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // The end day is copied as-is, so a 29 February end date throws when the prior
                     // year is not a leap year.
                     DateTime priorEndDate = new DateTime(pYear, pMonth, ((DateTime)options.endDate).Day);
-                    DateTime priorFisYear = GetStartOfFinancialYear(priorEndDate, buzYearEnd + 1);
+                    DateTime priorFisYear = GetStartOfFinancialYear(priorEndDate, buzYearEnd % 12 + 1);
                     // Comparing against two years back shifts both prior dates by one more year.
                     if (twoYearsPrior)
                     {
@@ -86,7 +86,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // fiscal year start, giving a year-to-date span.
                     DateTime currStart = startFisYear;
                     DateTime currEnd = (DateTime)options.endDate;
-                    DateTime priorStart = GetStartOfFinancialYear(priorEndDate, buzYearEnd + 1);
+                    DateTime priorStart = GetStartOfFinancialYear(priorEndDate, buzYearEnd % 12 + 1);
                     DateTime priorEnd = priorEndDate;
 
                 }
@@ -243,7 +243,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int buzYearEnd = int.Parse(glSetUp.businessYearEnd);
                 // The opening balance is looked up by the calendar year in which the fiscal year
                 // began.
-                DateTime startFisYear = GetStartOfFinancialYear((DateTime)options.startDate, buzYearEnd + 1);
+                DateTime startFisYear = GetStartOfFinancialYear((DateTime)options.startDate, buzYearEnd % 12 + 1);
                 openingBalance = getOpeningBalancesFromMaster(begInventory.idChartOfAccounts, startFisYear.Year, options.idDept);
 
                 if (options.startDate.Value.Month == buzYearEnd + 1)
@@ -377,7 +377,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int buzYearEnd = int.Parse(glSetUp.businessYearEnd);
-                DateTime startFisYear = GetStartOfFinancialYear(previousYearDate.startDate.Value, buzYearEnd + 1);
+                DateTime startFisYear = GetStartOfFinancialYear(previousYearDate.startDate.Value, buzYearEnd % 12 + 1);
                 openingBalance = getOpeningBalancesFromMaster(begInventory.idChartOfAccounts, startFisYear.Year, options.idDept);
 
                 // This test reads the current start month, while the day check below reads the

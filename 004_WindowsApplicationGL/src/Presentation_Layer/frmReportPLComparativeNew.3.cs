@@ -95,7 +95,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // end of 6 gives a start month of 7, so a start date in March 2024 maps to July
                 // 2023.
                 int businessYearEnd = int.Parse(glSetUp.businessYearEnd);
-                DateTime startDateOfBusinessYear = GetStartOfFinancialYear(options.startDate.Value, businessYearEnd + 1);
+                DateTime startDateOfBusinessYear = GetStartOfFinancialYear(options.startDate.Value, businessYearEnd % 12 + 1);
                 currYtd = getOpeningBalancesFromMaster(begInventory.id, startDateOfBusinessYear.Year, options.idDept);
 
                 if (twoYearsPrior)
@@ -384,7 +384,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (businessYearEnd != 12)
             {
-                DateTime startDateOfBusinessYear = GetStartOfFinancialYear(options.startDate.Value.AddYears(-1), businessYearEnd + 1);
+                DateTime startDateOfBusinessYear = GetStartOfFinancialYear(options.startDate.Value.AddYears(-1), businessYearEnd % 12 + 1);
             }
 
             ReportOptions changeDate = new ReportOptions();

@@ -633,7 +633,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             currentLessPrevPeriod.Add(options.startDate.Value);
             currentLessPrevPeriod.Add(options.endDate.Value);
 
-            DateTime startOfYear = GetStartOfFinancialYear(options.startDate.Value, businessYearEndMonth + 1);
+            DateTime startOfYear = GetStartOfFinancialYear(options.startDate.Value, businessYearEndMonth % 12 + 1);
             // When the requested period starts exactly on a fiscal-year start, the prior columns
             // and the YTD columns cover the whole preceding fiscal year rather than the same span
             // shifted back one year.
@@ -647,7 +647,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 DateTime fullYearEnd = new DateTime(fullYearEndYear, options.endDate.Value.Month, fullYearEndDay);
                 // The prior fiscal-year start is found from the clamped end date. The month
                 // argument is businessYearEndMonth + 1, the month after the year-end month.
-                DateTime fullYearstart = GetStartOfFinancialYear(fullYearEnd, businessYearEndMonth + 1);
+                DateTime fullYearstart = GetStartOfFinancialYear(fullYearEnd, businessYearEndMonth % 12 + 1);
 
                 if (twoYearsPrior)
                 {
@@ -722,7 +722,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // These names are swapped relative to their values. The first value added is the
                 // fiscal-year start and goes into PREV_YTD_STARTDATE, and the second is the prior
                 // end date and goes into PREV_YTD_ENDDATE. Keep this order of the Add calls.
-                DateTime prevEndYtd = GetStartOfFinancialYear(priorYrEndDate, businessYearEndMonth + 1);
+                DateTime prevEndYtd = GetStartOfFinancialYear(priorYrEndDate, businessYearEndMonth % 12 + 1);
                 DateTime prevStartYtd = priorYrEndDate;
 
                 currentLessPrevPeriod.Add(prevEndYtd);

@@ -364,7 +364,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     }
                     else
                     {
-                        DateTime yearStart = GetStartOfFinancialYear(options.startDate.Value, yearEnding + 1);
+                        DateTime yearStart = GetStartOfFinancialYear(options.startDate.Value, yearEnding % 12 + 1);
 
                         DateTime dtInventoryStart = yearStart;
                         DateTime dtInventoryEnd = options.startDate.Value.AddDays(-1);
@@ -377,7 +377,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    DateTime yearStart = GetStartOfFinancialYear(options.startDate.Value, yearEnding + 1);
+                    DateTime yearStart = GetStartOfFinancialYear(options.startDate.Value, yearEnding % 12 + 1);
 
                     DateTime dtInventoryStart = yearStart;
                     DateTime dtInventoryEnd = options.startDate.Value.AddDays(-1);
@@ -422,7 +422,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                                                                              x.entryDate.Value <= options.endDate.Value);
 
                 int yearEnding = int.Parse(glSetUp.businessYearEnd);
-                DateTime yearStart = GetStartOfFinancialYear(options.startDate.Value, yearEnding + 1);
+                DateTime yearStart = GetStartOfFinancialYear(options.startDate.Value, yearEnding % 12 + 1);
 
                 DateTime dtEndingStartYTD = yearStart;
                 endingInvAcctEntriesYTD = acctEntriesYTDAsOf.FindAll(x => x.entryDate.Value >= dtEndingStartYTD &&

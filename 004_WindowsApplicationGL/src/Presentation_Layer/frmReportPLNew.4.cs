@@ -148,7 +148,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 				});
 				int endMonth = int.Parse(glSetUp.businessYearEnd);
 			 
-				DateTime newStartDate = GetStartOfFinancialYear(options.startDate.Value, endMonth+1);
+				DateTime newStartDate = GetStartOfFinancialYear(options.startDate.Value, endMonth % 12 + 1);
 				endingInventoryStartDate = newStartDate;
 				entriesYTDAsOf = acctEntriesYTDAsOf.FindAll(delegate(ReportPLTable entry)
 				{

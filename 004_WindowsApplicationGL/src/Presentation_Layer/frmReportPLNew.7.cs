@@ -224,7 +224,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int monthForBusEnd = int.Parse(glSetUp.businessYearEnd);
                 // The setup stores the month the business year ends, so the year starts the
                 // following month. For example, end month 6 gives start month 7.
-                var start = GetStartOfFinancialYear(accountOptions.endDate.Value, monthForBusEnd + 1);
+                var start = GetStartOfFinancialYear(accountOptions.endDate.Value, monthForBusEnd % 12 + 1);
 
                 accountOptions.startDate = start;
                 if (options.idDept == -2)
@@ -328,7 +328,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int monthForBusEnd = int.Parse(glSetUp.businessYearEnd);
-                var start = GetStartOfFinancialYear(accountOptions.endDate.Value, monthForBusEnd + 1);
+                var start = GetStartOfFinancialYear(accountOptions.endDate.Value, monthForBusEnd % 12 + 1);
 
                 accountOptions.startDate = start;
 
@@ -485,7 +485,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int monthForBusEnd = int.Parse(glSetUp.businessYearEnd);
                 // The financial-year start is taken from the report start date, so the YTD and the
                 // master year follow the year in which the period begins.
-                var start = GetStartOfFinancialYear(accountOptions.startDate.Value, monthForBusEnd + 1);
+                var start = GetStartOfFinancialYear(accountOptions.startDate.Value, monthForBusEnd % 12 + 1);
 
                 accountOptions.startDate = start;
                 // This runs after startDate is moved to the financial-year start. The master rows

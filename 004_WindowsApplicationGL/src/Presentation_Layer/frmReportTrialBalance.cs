@@ -231,7 +231,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // after it. Example: year end 6 and end date March 2024 gives start month 7, and
                 // since March is before July the start is 1 July 2023. A year end of 12 would pass
                 // 13 and throw, and a non-numeric value makes int.Parse throw.
-                DateTime beginningDate = GetStartOfFinancialYear(options.endDate.Value, yearEnd + 1);
+                DateTime beginningDate = GetStartOfFinancialYear(options.endDate.Value, yearEnd % 12 + 1);
                 options.startDate = beginningDate;
                 // Opening balances are keyed by the year the fiscal year began, not the year of
                 // the end date, so a year that spans two calendar years reads the earlier year's

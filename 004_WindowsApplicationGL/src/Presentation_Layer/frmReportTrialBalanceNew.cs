@@ -383,7 +383,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // month after it. Example: year end 6 and end date 10 Feb 2024 give a start of 1
                 // Jul 2023 and master year 2023.
                 int endOfFiscalYear = int.Parse(glSetup.businessYearEnd);
-                DateTime startOfFiscalYear = GetStartOfFinancialYear(options.endDate.Value, endOfFiscalYear + 1);
+                DateTime startOfFiscalYear = GetStartOfFinancialYear(options.endDate.Value, endOfFiscalYear % 12 + 1);
                 options.startDate = startOfFiscalYear;
                 masterEntries = glc.populateGLMasterByYear(startOfFiscalYear.Year);
                 beginningYear = startOfFiscalYear.Year;
@@ -878,7 +878,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int endOfFiscalYear = int.Parse(glSetup.businessYearEnd);
-                DateTime startOfFiscalYear = GetStartOfFinancialYear(options.endDate.Value, endOfFiscalYear + 1);
+                DateTime startOfFiscalYear = GetStartOfFinancialYear(options.endDate.Value, endOfFiscalYear % 12 + 1);
                 endingInventoryStartDate = startOfFiscalYear;
                 entries = endingInventoryEntriesYTD.FindAll(i => i.entryDate >= endingInventoryStartDate && i.entryDate <= options.endDate.Value && i.accountNumber >= endingInventory.accountNumber && i.accountNumber <= endingInventory.accountNumber);
             }

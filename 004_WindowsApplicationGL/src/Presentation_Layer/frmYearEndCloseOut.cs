@@ -238,7 +238,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // year end of 8 and a selected month of 8/2016 this gives 1 September 2015.
                 // December is handled separately because 12 + 1 is not a valid month and would
                 // throw.
-                DateTime theStartDate = GetStartOfFinancialYear(selectedDate, selectedmonth+1);
+                DateTime theStartDate = GetStartOfFinancialYear(selectedDate, selectedmonth % 12 + 1);
                 opt.startDate = theStartDate;
                 opt.endDate = new DateTime(selectedDate.Year, selectedDate.Month, DateTime.DaysInMonth(selectedDate.Year, selectedDate.Month));
             }
@@ -734,7 +734,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 //get start of fiscal year by passing endmonth+1 to calculateStartDateOfFiscalYear
                 int selectedmonth = int.Parse(glSetup.businessYearEnd);
-                DateTime theStartDate = GetStartOfFinancialYear(selectedDate, selectedmonth + 1);
+                DateTime theStartDate = GetStartOfFinancialYear(selectedDate, selectedmonth % 12 + 1);
                 opt.startDate = theStartDate;
                 opt.endDate = new DateTime(selectedDate.Year, selectedDate.Month, DateTime.DaysInMonth(selectedDate.Year, selectedDate.Month));
                 // The fiscal year is named by the year it ends in, so the period Sep 2015 to Aug
@@ -801,7 +801,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 //get start of fiscal year by passing endmonth+1 to calculateStartDateOfFiscalYear
                 int selectedmonth = int.Parse(glSetup.businessYearEnd);
-                DateTime theStartDate = GetStartOfFinancialYear(selectedDate, selectedmonth+1);
+                DateTime theStartDate = GetStartOfFinancialYear(selectedDate, selectedmonth % 12 + 1);
                 opt.startDate = theStartDate;
                 opt.endDate = new DateTime(selectedDate.Year, selectedDate.Month, DateTime.DaysInMonth(selectedDate.Year, selectedDate.Month));
                 closingYear = opt.endDate.Value.Year; // other wise we take the actual year for closing ie. Sep2015 - Aug2016, year = 2016
