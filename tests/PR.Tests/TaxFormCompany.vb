@@ -184,6 +184,16 @@ Public Class TaxFormCompany
         Return DirectCast(form.GetType.GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(form), Control)
     End Function
 
+    ''' <summary>The company's rates and limits of a state for a year, by position, as the state's rates and limits screen saves them.</summary>
+    Public Sub AddStateRates(ByVal state As String, ByVal year As Integer, ByVal ParamArray rates() As (Short, Single))
+        Using db = Context()
+            For Each r In rates
+                db.PR_StateTaxes.InsertOnSubmit(New PR_StateTaxes With {.State = state, .Year = year, .PosID = r.Item1, .Rate = r.Item2, .Percent = True, .CreateDate = Date.Today})
+            Next
+            db.SubmitChanges()
+        End Using
+    End Sub
+
     Public Function Context() As MyDatabaseContext
         Return New MyDatabaseContext(ConnectionString)
     End Function

@@ -1,0 +1,87 @@
+Imports System.Windows.Forms
+Imports MelneRex.MelneRex
+Imports WindowsApplication_PR
+
+''' <summary>
+''' The state returns as the main window's state tab opens them for the state, year and quarter
+''' chosen there, filled from the quarter's payroll checks and the company's rates and limits for
+''' the state, and printed to PDF.
+''' </summary>
+Public Class TaxFormStateTests
+    Implements IDisposable
+
+    Private ReadOnly co As New TaxFormCompany("California,Missouri")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        co.Dispose()
+    End Sub
+
+    ''' <summary>Opens a state's return (a button of the state's group) for a year and quarter; the answer gets the form.</summary>
+    Private Sub OpenReturn(ByVal state As String, ByVal button As Integer, ByVal year As Integer, ByVal quarter As Integer, ByVal answer As Action(Of Form))
+        co.ChoosePeriod(co.StateTab, year, quarter)
+        Dim group = co.ChooseState(state)
+        TaxFormCompany.Answering(answer, Sub() co.Press(co.StateTab, group.Items(button)))
+    End Sub
+
+    <Fact>
+    Public Sub CaliforniaDE9_TotalsTheQuartersWagesAndContributions_AndPrintsThem()
+        ' UI 3.4% on the first 7,000 of each employee's wages in the year, ETT 0.1%, SDI 1.1%
+        ' with no wage limit.
+        co.AddStateRates("California", 2024, (1S, 3.4F), (2S, 7000.0F), (3S, 0.1F), (4S, 1.1F))
+        Dim rivera = co.AddEmployee("1", "Rivera", "CA")
+        Dim chen = co.AddEmployee("2", "Chen", "CA")
+        For m = 1 To 6
+            co.AddCheck(rivera, New Date(2024, m, 15), 3000D, "CA", (PR_DeductionDefault._StateWT, 90D))
+            co.AddCheck(chen, New Date(2024, m, 15), 1000D, "CA", (PR_DeductionDefault._StateWT, 30D))
+        Next
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("California")
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of CA_DE9)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox4", "TextBox19", "TextBox5", "TextBox6", "TextBox20", "TextBox7", "TextBox8", "TextBox9")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(0)))
+
+        ' Total subject wages; UI-taxable wages (Rivera's 9,000 of the first quarter used up his
+        ' 7,000, Chen has 4,000 left), UI and ETT on them; SDI wages and SDI; withholding; total.
+        Assert.Equal({"12,000.00", "3,000.00", "102.00", "3.00", "12,000.00", "132.00", "360.00", "597.00"}, shown)
+        Assert.Contains("12,000.00", text)
+        Assert.Contains("597.00", text)
+        Assert.Contains("Sample Payroll Co", text)
+    End Sub
+
+    ''' <summary>
+    ''' A quarter's unemployment wages are those of the checks dated in it, from its first day to its
+    ''' last: a check of March 31 belongs to the first quarter and only uses up the year's wage
+    ''' base, one of July 1 to the third.
+    ''' </summary>
+    <Fact>
+    Public Sub MissouriMODES_TakesTheChecksOfTheQuartersDays_UpToTheYearsWageBase()
+        co.AddStateRates("Missouri", 2024, (1S, 2.376F), (2S, 10500.0F))
+        Dim rivera = co.AddEmployee("1", "Rivera", "MO")
+        For m = 1 To 6
+            co.AddCheck(rivera, New Date(2024, m, 15), 2000D, "MO")
+        Next
+        Dim chen = co.AddEmployee("2", "Chen", "MO")
+        co.AddCheck(chen, New Date(2024, 3, 31), 3000D, "MO")
+        co.AddCheck(chen, New Date(2024, 4, 1), 1000D, "MO")
+        co.AddCheck(chen, New Date(2024, 6, 30), 1500D, "MO")
+        co.AddCheck(chen, New Date(2024, 7, 1), 800D, "MO")
+
+        Dim shown As String() = Nothing
+        OpenReturn("Missouri", 3, 2024, 2, Sub(f)
+                                                Assert.IsType(Of MODES)(f)
+                                                shown = TaxFormCompany.Shown(f, "TextBox7", "TextBox9", "TextBox8", "TextBox10")
+                                                f.BeginInvoke(Sub() TaxFormCompany.Click(f, "ActCancel"))
+                                            End Sub)
+
+        ' Total wages 6,000 + 2,500; taxable: Rivera 4,500 left of the 10,500 base, Chen 2,500;
+        ' the excess; the contribution at 2.376%.
+        Assert.Equal({"8,500.00", "7,000.00", "1,500.00", "166.32"}, shown)
+    End Sub
+End Class
