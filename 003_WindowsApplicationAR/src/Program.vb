@@ -14,6 +14,16 @@ Module Program
 
     <STAThread()>
     Sub Main(ByVal args As String())
+        Application.EnableVisualStyles()
+        Application.SetCompatibleTextRenderingDefault(False)
+        Application.Run(CreateMainForm(args))
+    End Sub
+
+    ''' <summary>
+    ''' The main window with its public fields filled from the arguments, once the company's
+    ''' database and setup options file are there.
+    ''' </summary>
+    Friend Function CreateMainForm(ByVal args As String()) As MainFormAR
         Dim frmMain As New MainFormAR
         If args.Length > 0 Then frmMain.m_strMyCompanyID = args(0)
         If args.Length > 1 Then frmMain.m_strConnectionString = args(1)
@@ -28,11 +38,8 @@ Module Program
 
         CreateCompanyDatabase(frmMain.m_strConnectionString)
         CreateCompanySetupFile(frmMain.m_strDatabasePath & frmMain.m_strMyCompanyID & gsCOMPANY_INF_FILE_NAME)
-
-        Application.EnableVisualStyles()
-        Application.SetCompatibleTextRenderingDefault(False)
-        Application.Run(frmMain)
-    End Sub
+        Return frmMain
+    End Function
 
     ''' <summary>
     ''' Creates the company database from the data model when the file named in the connection

@@ -1,0 +1,459 @@
+Imports System.IO
+Imports System.Reflection
+Imports C1.Win.C1FlexGrid
+
+''' <summary>
+''' Each job of Accounts Receivable once, opened from the main window's ribbon on a throw-away
+''' company started as the program starts: typed input in, the company database, the report or
+''' the printed PDF read back.
+''' </summary>
+<Collection("AR")>
+Public Class JobTests
+    Implements IDisposable
+
+    Private ReadOnly co As New Company
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        co.Dispose()
+    End Sub
+
+    ''' <summary>A step closing a list screen once look has read it.</summary>
+    Private Shared Function Closing(Of T As Form)(Optional ByVal look As Action(Of T) = Nothing) As Func(Of Form, Boolean)
+        Return Company.On(Of T)(Sub(f)
+                                    If look IsNot Nothing Then look(f)
+                                    f.Close()
+                                End Sub)
+    End Function
+
+    Private Shared Sub Raise(ByVal c As Control, ByVal handler As String)
+        GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub Check(ByVal grid As C1FlexGrid, ByVal row As Integer, ByVal col As Integer)
+        GetType(C1FlexGrid).GetMethod("ToggleCheck", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {row, col})
+    End Sub
+
+    <Fact>
+    Public Sub Start_CreatesTheCompanyDatabaseAndOptionsFile_AndShowsTheCompany()
+        Assert.True(File.Exists(Path.Combine(co.Folder, "01", "MyDatabase.sdf")))
+        Assert.Contains("<post_default_index_posting_method></post_default_index_posting_method>", File.ReadAllText(Path.Combine(co.Folder, "01", "Setup_Options.xml")))
+        Assert.Equal("Test Company - Company ID: 01 - AR", co.Main.RibbonLabel2.Text)
+        Assert.Equal(-1, Utility.g_intDefaultIndexPostingMethod_Setup)
+        Assert.True(co.Main.rbtnPostToGL.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Customers_Add_SavesTheCustomerWithItsAddressAndContact()
+        Dim listed As New List(Of String)
+        co.Driving(Sub() co.Press(co.Main.rbtnCustomers),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_CustomerInformation)(Sub(f)
+                                                             f.txtCustomerCode.Text = "C300"
+                                                             f.txtCustomerName.Text = "Cedar Shop"
+                                                             f.txtAddress1.Text = "3 Pine Rd"
+                                                             f.txtCity.Text = "Joliet"
+                                                             f.cmbState.SelectedItem = "IL"
+                                                             f.txtZip.Text = "60431"
+                                                             f.mtxtPhone.Text = "8155550123"
+                                                             f.txtContactPerson.Text = "Ann Lee"
+                                                             f.btnSave.PerformClick()
+                                                         End Sub),
+                   Closing(Of AR_ActivitiesForm)(Sub(f) listed.AddRange(Enumerable.Range(1, f.fgActivities.Rows.Count - 1).Select(Function(r) CStr(f.fgActivities(r, 3))))))
+        Using db = co.Db()
+            Dim c = db.AR_Customers.Single(Function(x) x.CustomerCode = "C300")
+            Assert.Equal("Cedar Shop", c.CustomerName)
+            Assert.Equal("JOLIET", c.Main_AddressInfo.City)
+            Assert.Equal("ANN LEE", c.Main_AddressInfo.ContactPerson)
+        End Using
+        Assert.Contains("C300", listed)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerCredit_Add_GivesTheCustomerACreditBalance()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.Driving(Sub() co.Press(co.Main.rbtnCustomerCredit),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_CustomerCreditInformation)(Sub(f)
+                                                                   Company.Pick(f.cmbCustomerCode, "C100")
+                                                                   f.txtAmount.Text = "25"
+                                                                   f.btnSave.PerformClick()
+                                                               End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Using db = co.Db()
+            Dim credit = db.AR_Credits.Single()
+            Assert.Equal(id, credit.CustomerID)
+            Assert.Equal(25D, CDec(credit.CreditAmount))
+            Assert.Equal(25D, CDec(credit.CreditCurrentBalance))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalesItems_Add_SavesTheItemWithItsPrice()
+        co.Driving(Sub() co.Press(co.Main.rbtnSalesItems),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_SalesItemInformation)(Sub(f)
+                                                              f.txtSalesItemNumber.Text = "BOLT"
+                                                              f.txtDescription.Text = "Steel bolt"
+                                                              f.txtUnitPrice.Text = "1.25"
+                                                              f.rbIsTaxableItem.Checked = True
+                                                              f.btnSave.PerformClick()
+                                                          End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Using db = co.Db()
+            Dim item = db.AR_SalesItems.Single(Function(x) x.SalesItemID = "BOLT")
+            Assert.Equal("Steel bolt", item.Description)
+            Assert.Equal(1.25D, CDec(item.UnitPrice))
+            Assert.True(item.Taxable)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalesTaxes_Update_ChangesTheRate()
+        co.Driving(Sub() co.Press(co.Main.rbtnSalesTaxes),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnUpdate.PerformClick()),
+                   Company.On(Of AR_SalesTax)(Sub(f)
+                                                  f.txtSalesTaxRate.Text = "6"
+                                                  f.btnSave.PerformClick()
+                                              End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Using db = co.Db()
+            Assert.Equal(6D, CDec(db.AR_SalesTaxes.Single().SalesTaxRate))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalesPeople_Add_KeepsTheSocialSecurityNumberEncrypted()
+        co.Driving(Sub() co.Press(co.Main.rbtnSalesPeople),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_SalesPeopleInformation)(Sub(f)
+                                                                f.txtSalesPersonID.Text = "SP1"
+                                                                f.txtFirstName.Text = "Sally"
+                                                                f.txtLastName.Text = "Seller"
+                                                                f.mtxtSSN.Text = "123456789"
+                                                                f.txtAddress1.Text = "9 Market St"
+                                                                f.txtCity.Text = "Peoria"
+                                                                f.cmbState.SelectedItem = "IL"
+                                                                f.txtZip.Text = "61602"
+                                                                f.mtxtPhone.Text = "3095550111"
+                                                                f.btnSave.PerformClick()
+                                                            End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Using db = co.Db()
+            Dim p = db.AR_SalesPeople.Single()
+            Assert.Equal("Sally", p.FName)
+            Assert.DoesNotContain("6789", p.SSN)
+            Assert.Equal("123 - 45- 6789", New WELSANOR.MainSecurityManager().StringDecrypt(p.SSN, Module_MSG.g_MSGText))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Shippers_Delete_AfterBothConfirmations_RemovesTheShipper()
+        Using db = co.Db()
+            db.AR_Shippers.InsertOnSubmit(New AR_Shippers With {.ShipperID = "UPS", .Name = "UNITED PARCEL", .Main_AddressInfo = New Main_AddressInfo With {.Address1 = "1 Ship Way", .City = "Atlanta", .State = "GA", .Zip = "30301"}})
+            db.SubmitChanges()
+        End Using
+        co.Driving(Sub() co.Press(co.Main.rbtnShippers),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnDelete.PerformClick()),
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Equal(2, co.Messages.Count)
+        Using db = co.Db()
+            Assert.Empty(db.AR_Shippers)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecurringCharges_Add_SavesTheChargeAndItsLine()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.Driving(Sub() co.Press(co.Main.rbtnRecurringCharges),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_RecurringCharges)(Sub(f)
+                                                          f.txtDescription.Text = "Monthly service"
+                                                          Company.Pick(f.cmbCustomerCode, "C100")
+                                                          Company.Type(f.fgRecChargesDetails, 1, 0, "2")
+                                                          Company.Type(f.fgRecChargesDetails, 1, 1, "WIDGET")
+                                                          f.btnSave.PerformClick()
+                                                      End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Empty(co.Messages)
+        Using db = co.Db()
+            Dim charge = db.AR_RecurringChargesInfo.Single()
+            Assert.Equal(id, charge.CustomerID)
+            Assert.Equal("Monthly service", charge.RecurringDescription)
+            Dim line = db.AR_RecurringChargesDetails.Single()
+            Assert.Equal(charge.Id, line.RecurringChargesID)
+            Assert.Equal(1L, line.SalesItemID)
+            Assert.Equal(50D, CDec(line.Amount))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Invoices_Add_SavesTheLinesTaxAndCustomerBalance()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.Driving(Sub() co.Press(co.Main.rbtnInvoices),
+                   Company.On(Of AR_InvoiceActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_Invoice)(Sub(f)
+                                                 Company.Pick(f.cmbCustomerCode, "C100")
+                                                 f.txtInvoiceNumber.Text = "5001"
+                                                 Company.Type(f.fgInvoiceDetails, 1, 0, "2")
+                                                 Company.Type(f.fgInvoiceDetails, 1, 1, "WIDGET")
+                                                 f.btnSave.PerformClick()
+                                             End Sub),
+                   Closing(Of AR_InvoiceActivitiesForm)())
+        Using db = co.Db()
+            Dim inv = db.AR_Invoices.Single(Function(i) i.InvoiceNumber = "5001")
+            Assert.Equal(id, inv.CustomerID)
+            Assert.Equal(4D, CDec(inv.TaxSalesAmount))
+            Assert.Equal(54D, CDec(inv.TotalAmount))
+            Assert.Equal(54D, CDec(inv.BalanceDue))
+            Assert.Equal("1", inv.AR_InvoiceDetails.Single().EntryType)
+            Assert.Equal(54D, CDec(db.AR_Customers.Single().CurrentBalance))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Payments_Add_AppliedToAnInvoice_ClosesIt()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        Dim invoice = co.AddInvoice(id, "1001", Today, 80D)
+        co.Driving(Sub() co.Press(co.Main.rbtnPayments),
+                   Company.On(Of AR_PaymentActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_AddPayment)(Sub(f)
+                                                    Company.Pick(f.cmbCustomerCode, "C100")
+                                                    f.txtCheckNumber.Text = "777"
+                                                    f.txtPaymentAmount.Text = "80"
+                                                    Raise(f.txtPaymentAmount, "OnValidated")
+                                                    Check(f.fgInvoices, 1, 1)
+                                                    f.btnSave.PerformClick()
+                                                    f.Close()
+                                                End Sub),
+                   Closing(Of AR_PaymentActivitiesForm)())
+        Using db = co.Db()
+            Dim inv = db.AR_Invoices.Single()
+            Assert.Equal(0D, CDec(inv.BalanceDue))
+            Assert.True(inv.Closed)
+            Assert.Equal(80D, CDec(db.AR_Payments.Single().PaymentAmount))
+            Assert.Equal(0D, CDec(db.AR_Customers.Single().CurrentBalance))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Statements_Print_ShowsEachCustomersOpenInvoices()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today, 80D)
+        Dim text As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.RibbonButton29),
+                   Company.On(Of AR_Statements)(Sub(f)
+                                                    f.dpFromDate.Value = Today.AddMonths(-1)
+                                                    f.txtMsgLine1.Text = "Thank you"
+                                                    f.btnPrint.PerformClick()
+                                                End Sub),
+                   Closing(Of AR_PdfView)(Sub(f) text = Company.PdfText(f.fileName.Replace("\", "/"))),
+                   Closing(Of AR_Statements)())
+        Assert.Contains("Acme Corp", text)
+        Assert.Contains("1001", text)
+        Assert.Contains("80.00", text)
+        Assert.Contains("Thank you", text)
+    End Sub
+
+    <Fact>
+    Public Sub PostRecurringCharges_MakesAnInvoiceFromTheCharge()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        Using db = co.Db()
+            Dim charge As New AR_RecurringChargesInfo With {.CustomerID = id, .RecurringDescription = "Monthly service", .TotalAmount = 40D, .TaxRate = 0,
+                                                              .TaxSalesAmount = 0, .FreightAmount = 0, .SalesTaxStatus = 0, .CreateDate = Today}
+            charge.AR_RecurringChargesDetails.Add(New AR_RecurringChargesDetails With {.EntryType = "1", .SalesItemID = 2, .Description = "Service hour", .QtyDecimal = 1, .UnitPrice = 40D, .Amount = 40D, .Taxable = False})
+            db.AR_RecurringChargesInfo.InsertOnSubmit(charge)
+            db.SubmitChanges()
+        End Using
+        co.Driving(Sub() co.Press(co.Main.RibbonButton30),
+                   Company.On(Of AR_PostRecurringCharges)(Sub(f)
+                                                              f.txtStartingInvoiceNum.Text = "3001"
+                                                              Check(f.fgRecCharges, 1, 1)
+                                                              f.btnPost.PerformClick()
+                                                          End Sub))
+        Assert.Equal({"Recurring charges have been posted."}, co.Messages.ToArray)
+        Using db = co.Db()
+            Dim inv = db.AR_Invoices.Single()
+            Assert.Equal("3001", inv.InvoiceNumber)
+            Assert.Equal(40D, CDec(inv.TotalAmount))
+            Assert.Equal("Service hour", inv.AR_InvoiceDetails.Single().Description)
+            Assert.NotNull(db.AR_RecurringChargesInfo.Single().LastPostedDate)
+            Assert.Equal(40D, CDec(db.AR_Customers.Single().CurrentBalance))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LateCharges_ChargeOverdueInvoicesTheirRate()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today.AddDays(-60), 200D)
+        co.Driving(Sub() co.Press(co.Main.rbtnCalculateLateCharges),
+                   Company.On(Of AR_CalculateLateCharges)(Sub(f)
+                                                              f.nudAfterDaysNumber.Value = 30
+                                                              f.txtLateChargeRate.Text = "1.5"
+                                                              f.txtNextInvoiceNumber.Text = "9001"
+                                                              f.btnAdd.PerformClick()
+                                                          End Sub),
+                   Closing(Of AR_CalculateLateCharges)())
+        Assert.Equal({"1 customers have received/recieved late charges."}, co.Messages.ToArray)
+        Using db = co.Db()
+            Dim charge = db.AR_Invoices.Single(Function(i) i.InvoiceType = "LC")
+            Assert.Equal("9001", charge.InvoiceNumber)
+            Assert.Equal(3D, CDec(charge.TotalAmount))
+            Assert.Equal(203D, CDec(db.AR_Customers.Single().CurrentBalance))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GLAccountMapping_SavesTheChosenAccountsById()
+        co.Driving(Sub() co.Press(co.Main.rbtnGLPostingAccountNumbers),
+                   Company.On(Of AR_GL_Accounts)(Sub(f)
+                                                     Company.Type(f.fgAccuralReceivables, 1, 2, "2-")
+                                                     Company.Type(f.fgAccuralReceivables, 1, 3, "4-")
+                                                     f.btnSave.PerformClick()
+                                                 End Sub))
+        Using db = co.Db()
+            Dim first = db.AR_AccountsGL.Single(Function(a) a.Id = 1)
+            Assert.Equal(2L, first.Debit)
+            Assert.Equal(4L, first.Credit)
+            Assert.Equal("4000", db.GL_ChartOfAccounts.Single(Function(a) a.Id = first.Credit.Value).AccountNumber.ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PostToGL_WritesBalancedLedgerEntriesAndMarksTheInvoicePosted()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today, 80D)
+        Using db = co.Db()
+            For i = 1 To 10
+                db.AR_AccountsGL.InsertOnSubmit(New AR_AccountsGL With {.Id = i, .Debit = 2, .Credit = 4})
+            Next
+            db.SubmitChanges()
+        End Using
+        Utility.g_intDefaultIndexPostingMethod_Setup = 0
+        Dim report As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.rbtnPostToGL),
+                   Company.On(Of AR_PostingToGL)(Sub(f)
+                                                     f.btnLoadEntries.PerformClick()
+                                                     f.btnPost.PerformClick()
+                                                 End Sub),
+                   Closing(Of AR_ReportC1PrintDocument)(Sub(f) report = Company.DocumentText(f.C1PrintDocument1)),
+                   Closing(Of AR_PostingToGL)())
+        Using db = co.Db()
+            Assert.True(db.AR_Invoices.Single().GLPosted)
+            Dim lines = db.GL_LedgerDetails.ToList
+            Assert.Equal({2L, 4L}, lines.Select(Function(l) l.idAccount.Value).OrderBy(Function(a) a).ToArray)
+            Assert.All(lines, Sub(l) Assert.Equal(80D, CDec(l.Amount)))
+        End Using
+        Assert.Contains("4000 Sales", report)
+    End Sub
+
+    <Fact>
+    Public Sub Purge_RemovesTheCustomersClosedInvoicesAndTheirPayments()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        Dim invoice = co.AddInvoice(id, "1001", Today.AddDays(-10), 80D)
+        Using db = co.Db()
+            Dim inv = db.AR_Invoices.Single()
+            inv.BalanceDue = 0
+            inv.Closed = True
+            Dim pay As New AR_Payments With {.CustomerID = id, .PaymentAmount = 80D, .PaymentDate = Today.AddDays(-5), .PaymentCheckNumber = "777", .GLPosted = False}
+            pay.AR_PaymentDetails.Add(New AR_PaymentDetails With {.InvoiceID = invoice, .PaymentAmount = 80D, .PaymentType = 0})
+            db.AR_Payments.InsertOnSubmit(pay)
+            db.SubmitChanges()
+        End Using
+        co.Driving(Sub() co.Press(co.Main.RibbonButton35),
+                   Company.On(Of AR_Purge)(Sub(f)
+                                               Company.Pick(f.cmbCustomerCode, "C100")
+                                               f.btnPurge.PerformClick()
+                                           End Sub),
+                   Closing(Of AR_Purge)())
+        Assert.Equal(2, co.Messages.Count)
+        Using db = co.Db()
+            Assert.Empty(db.AR_Invoices)
+            Assert.Empty(db.AR_Payments)
+            Assert.Empty(db.AR_PaymentDetails)
+            Assert.Single(db.AR_Customers)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseMaintenance_Process_RecalculatesTheCustomerBalance()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today, 80D)
+        Using db = co.Db()
+            db.AR_Customers.Single().CurrentBalance = 999D
+            db.SubmitChanges()
+        End Using
+        co.Driving(Sub() co.Press(co.Main.RibbonButton34),
+                   Company.On(Of AR_DatabaseMaintenance)(Sub(f)
+                                                             f.btnUpdate.PerformClick()
+                                                             f.Close()
+                                                         End Sub))
+        Using db = co.Db()
+            Assert.Equal(80D, CDec(db.AR_Customers.Single().CurrentBalance))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Setup_Save_WritesTheOptionsTheProgramReadsBack()
+        co.Driving(Sub() co.Press(co.Main.rbtnARSetup),
+                   Company.On(Of AR_SetupInformation)(Sub(f)
+                                                          f.cmbCurrentPostingMethod.SelectedIndex = 1
+                                                          f.chkUseAutomaticInvoiceNumbering.Checked = True
+                                                          f.txtNextInvoiceNumberToUse.Enabled = True
+                                                          f.txtNextInvoiceNumberToUse.Text = "7001"
+                                                          f.chkWarnIfCreditLimitIsExceeded.Checked = True
+                                                          f.btnSave.PerformClick()
+                                                      End Sub))
+        Assert.Equal(1, Utility.g_intDefaultIndexPostingMethod_Setup)
+        Assert.True(Utility.g_blnUseAutoInvoiceNumbering_Setup)
+        Assert.True(Utility.g_blnCreditLimitExceeded_Setup)
+        Assert.Equal(7001, Module_Invoice.GetNextInvoiceNumberToUseFromSetupDBTable())
+        Dim xml = File.ReadAllText(Path.Combine(co.Folder, "01", "Setup_Options.xml"))
+        Assert.Contains("<post_default_index_posting_method>1</post_default_index_posting_method>", xml)
+        Assert.Contains("<post_auto_invoice_number>True</post_auto_invoice_number>", xml)
+    End Sub
+
+    <Theory>
+    <InlineData("RibbonButton19", "Customer Inquiry", "1001")>
+    <InlineData("RibbonButton20", "Aging Report", "1001")>
+    <InlineData("RibbonButton21", "Sales by Sales Item", "Service hour")>
+    <InlineData("RibbonButton22", "Sales by Customer", "Acme Corp")>
+    <InlineData("RibbonButton24", "Credit Balance Reconciliation", "Acme Corp")>
+    <InlineData("RibbonButton41", "Discount Report", "Total")>
+    <InlineData("RibbonButton23", "Sales Tax Report", "80.00")>
+    <InlineData("RibbonButton25", "Payment Report", "777")>
+    <InlineData("RibbonButton26", "Sales Person Report", "1001")>
+    <InlineData("RibbonButton27", "Activity History", "1001")>
+    <InlineData("RibbonButton28", "Purchase Order Report", "PO-9")>
+    Public Sub Reports_PrintTheirRowsToThePreview(ByVal button As String, ByVal title As String, ByVal row As String)
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today, 80D)
+        Using db = co.Db()
+            db.AR_SalesPeople.InsertOnSubmit(New AR_SalesPeople With {.SalesPersonID = "SP1", .FName = "Sally", .LName = "Seller"})
+            db.AR_Credits.InsertOnSubmit(New AR_Credits With {.CustomerID = id, .CreditAmount = 25D, .CreditCurrentBalance = 25D, .CreditDate = Today, .CreditTypeInfo = 0})
+            db.AR_Payments.InsertOnSubmit(New AR_Payments With {.CustomerID = id, .PaymentAmount = 10D, .PaymentDate = Today, .PaymentCheckNumber = "777"})
+            db.SubmitChanges()
+            Dim inv = db.AR_Invoices.Single()
+            inv.SalesPersonID = db.AR_SalesPeople.Single().Id
+            inv.PONumber = "PO-9"
+            db.SubmitChanges()
+        End Using
+        Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim item = DirectCast(GetType(MainFormAR).GetProperty(button, flags).GetValue(co.Main), C1.Win.C1Ribbon.RibbonItem)
+        Dim text As String = Nothing
+        Dim dialog As Form = Nothing
+        co.Driving(Sub() co.Press(item),
+                   Function(f)
+                       Dim print = f.GetType.GetProperty("btnPrint", flags)
+                       If print Is Nothing Then Return False
+                       dialog = f
+                       Company.Later(f, DirectCast(print.GetValue(f), Button))
+                       Return True
+                   End Function,
+                   Closing(Of AR_ReportC1PrintDocument)(Sub(f)
+                                                            text = Company.DocumentText(f.C1PrintDocument1)
+                                                            dialog.BeginInvoke(New Action(AddressOf dialog.Close))
+                                                        End Sub))
+        Assert.Contains(title, text)
+        Assert.Contains(row, text)
+    End Sub
+End Class
