@@ -412,7 +412,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             ReportOptions options = new ReportOptions();
             string optionsChosen = string.Empty;
 
-            optionsChosen = "Cash Receipts";
+            optionsChosen = "CashReceiptsReport";                                       //the report frmReportCashReceipts prints
 
             options.optionsChosen = optionsChosen;
             options.startDate = convertToDateTime(dateStarting);

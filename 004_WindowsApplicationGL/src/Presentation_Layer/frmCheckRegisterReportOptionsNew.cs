@@ -623,13 +623,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (rbSortByCheckNumber.Checked)
                 options.plSortByCheckNumber = true;
 
-            // "2" is the default option code and "7" replaces it when the alternate format is
-            // ticked. The report reads these codes, so they must not be renumbered here alone.
-            glOptionChosen = "2"; // default Cash Account
+            // The report frmReportChkRegisterNew prints: the check register with its running
+            // balance, or the deposit and check register when the alternate format is ticked.
+            glOptionChosen = "Check Register"; // default Cash Account
 
             if (chkUseAlternateFormat.Checked)
             {
-                glOptionChosen = "7";
+                glOptionChosen = "Cash Book";
             }
             options.optionsChosen = glOptionChosen;
             options.startDate = convertToDateTime(dateStarting);

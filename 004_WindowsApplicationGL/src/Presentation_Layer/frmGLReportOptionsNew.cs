@@ -289,24 +289,23 @@ namespace WindowsApplication_GL.Presentation_Layer
             string theOptionsChosen = string.Empty;
 
 
-            // The option string always starts with exactly one format letter, "N" for normal or
-            // "S" for special, and flag letters follow in a fixed order: T, E, D, C. For example,
-            // special format with Extra Entry and Debit checked gives "SED", and a normal report
-            // with nothing checked gives "N". btnOk_Click tests this string with Contains("S") and
-            // Contains("E"), so the letters must stay unique.
-            theOptionsChosen = "N"; // Normal Report
+            // The '|'-separated names frmReportGLNew reads: the report first, "GlReport" for the
+            // normal one or "GlReportSp" for the special format, then the flags in a fixed order.
+            // For example, special format with Extra Entry and Debit checked gives
+            // "GlReportSp|ExtraEntryDescription|SupressDebit".
+            theOptionsChosen = "GlReport"; // Normal Report
             if (chkBoxPrintInSpecialFormat.Checked)
             {
-                theOptionsChosen = "S";
+                theOptionsChosen = "GlReportSp";
             }
             if (chkBoxPrintTotalsOnly.Checked) // Totals Only
-                theOptionsChosen = theOptionsChosen + "T";
+                theOptionsChosen = theOptionsChosen + "|PrintTotalsOnly";
             if (chkBoxPrintExtraEntry.Checked) // Extra Entry
-                theOptionsChosen = theOptionsChosen + "E";
+                theOptionsChosen = theOptionsChosen + "|ExtraEntryDescription";
             if (chkBoxSuppressCashAccountDebit.Checked) // Debit Cash Account
-                theOptionsChosen = theOptionsChosen + "D";
+                theOptionsChosen = theOptionsChosen + "|SupressDebit";
             if (chkBoxSuppressCashAccountCredit.Checked) // Credit Cash Account
-                theOptionsChosen = theOptionsChosen + "C";
+                theOptionsChosen = theOptionsChosen + "|SupressCredit";
 
             return theOptionsChosen;
         }
@@ -821,7 +820,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // CashAccountHandler returns false, flagNext stays false and no report form is built.
             // That happens when the user declines or cancels the setup, and in that case the
             // dialog is also closed.
-            if (options.optionsChosen.Contains("E") || options.optionsChosen.Contains("S")) // Extra Entry || Special Report format
+            if (options.optionsChosen.Contains("ExtraEntryDescription") || options.optionsChosen.Contains("GlReportSp")) // Extra Entry || Special Report format
                 // needs to know the beginning balance for the report
             {
                 flagNext = CashAccountHandler(options);
@@ -987,7 +986,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             long nul = 0;
 
-            if (options.optionsChosen.Contains("E") || options.optionsChosen.Contains("S")) // Extra Entry or Special Report Format
+            if (options.optionsChosen.Contains("ExtraEntryDescription") || options.optionsChosen.Contains("GlReportSp")) // Extra Entry or Special Report Format
             // needs to know the beginning balance for the report
             {
                 options.idCashAccount = nul;
