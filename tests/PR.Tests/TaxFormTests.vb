@@ -110,6 +110,74 @@ Public Class TaxFormTests
         Assert.Equal({wageBase, tax, "230,000.00", "6,670.00", "30,000.00", "270.00"}, shown)
     End Sub
 
+    ''' <summary>An employee's W-2 of a year, as the W-2 processing saves it (boxes 1 to 6, the first state line).</summary>
+    Private Sub AddW2(ByVal employee As Long, ByVal year As Integer, ByVal wages As Decimal, ByVal withheld As Decimal, ByVal stateWithheld As Decimal,
+                      Optional ByVal code12 As String = Nothing, Optional ByVal amount12 As Decimal = 0)
+        Using db = co.Context()
+            db.PR_W2Information.InsertOnSubmit(New PR_W2Information With {.EmpID = employee, .Year = year, .FieldVoid = False,
+                .Field1 = wages, .Field2 = withheld, .Field3 = wages, .Field4 = wages * 0.062D, .Field5 = wages, .Field6 = wages * 0.0145D,
+                .Field12_1Code = code12, .Field12_1 = If(code12 Is Nothing, CType(Nothing, Decimal?), amount12),
+                .Field15_1 = "CA", .Field16_1 = wages, .Field17_1 = stateWithheld, .Field14b_1Code = "", .Field14b_2Code = "", .CreateDate = Date.Today})
+            db.SubmitChanges()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FormW3_TotalsTheYearsW2sOfTheEmployeesOfOneKind_AndPrintsThem()
+        AddW2(co.AddEmployee("1", "Rivera", "CA"), 2024, 36000D, 3600D, 1080D)
+        Dim chen = co.AddEmployee("2", "Chen", "CA")
+        AddW2(chen, 2024, 12000D, 1200D, 360D, "D", 500D)
+        ' Another year's statement and a farm worker's are not on the 941 employees' W-3.
+        AddW2(chen, 2023, 11000D, 1100D, 330D)
+        AddW2(co.AddEmployee("3", "Ortiz", "CA", PR_EmployeeType._943), 2024, 9000D, 900D, 270D)
+        co.ChoosePeriod(co.FederalTab, 2024, 4)
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of PR_W3Report)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox2", "TextBox14", "TextBox15", "TextBox16", "TextBox17", "TextBox18", "TextBox19", "TextBox24", "TextBox26", "TextBox29", "TextBox30")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, FederalButton(11)))
+
+        ' Number of W-2s, boxes 1 to 6, box 12a (deferred compensation, code D), the state, its
+        ' wages (box 16) and income tax (box 17).
+        Assert.Equal({"2", "48000.00", "4800.00", "48000.00", "2976.00", "48000.00", "696.00", "500.00", "CA", "48000.00", "1440.00"}, shown)
+        Assert.Contains("48000.00", text)
+        Assert.Contains("1440.00", text)
+    End Sub
+
+    <Fact>
+    Public Sub FormW2_PrintsTheYearsStatementOfEachEmployee()
+        AddW2(co.AddEmployee("1", "Rivera", "CA"), 2024, 36000D, 3600D, 1080D)
+        AddW2(co.AddEmployee("2", "Chen", "CA"), 2024, 12000D, 1200D, 360D)
+        co.ChoosePeriod(co.FederalTab, 2024, 4)
+
+        Dim listed As String = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Dim w2 = DirectCast(f, PR_W2Report)
+                                                  listed = w2.Label2.Text
+                                                  ' The employee's copy B.
+                                                  w2.CheckedListBox1.SetItemChecked(2, True)
+                                                  f.BeginInvoke(Sub()
+                                                                    w2.ActPrint.PerformClick()
+                                                                    w2.ActCancel.PerformClick()
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, FederalButton(9)))
+
+        Assert.Equal("Total Record(s): 2", listed)
+        ' Each statement: wages and federal withholding, social security and Medicare wages and tax,
+        ' the state line.
+        Assert.Contains("Rivera", text)
+        Assert.Contains("$36,000.00   $3,600.00", text)
+        Assert.Contains("$36,000.00   $2,232.00", text)
+        Assert.Contains("CA                       $36,000.00   $1,080.00", text)
+        Assert.Contains("Chen", text)
+        Assert.Contains("$12,000.00   $1,200.00", text)
+    End Sub
+
     ''' <summary>Which screen a federal button opens for a year (and quarter): each year has its own version of the return.</summary>
     <Theory>
     <InlineData(3, 2021, 4, "PR_940_20")>
