@@ -52,6 +52,8 @@ Public Class Main_CheckRegister
 	
 	Private _QuantityCode As String
 	
+	Private _IsDependentCare As Global.System.Nullable(Of Boolean)
+	
 	Private _PR_DeductionInformation As Global.System.Data.Linq.EntitySet(Of PR_DeductionInformation)
 	
 	Private _PR_PayInformation As Global.System.Data.Linq.EntitySet(Of PR_PayInformation)
@@ -421,6 +423,20 @@ Public Class Main_CheckRegister
 				Me.SendPropertyChanging
 				Me._QuantityCode = value
 				Me.SendPropertyChanged("QuantityCode")
+			End If
+		End Set
+	End Property
+	
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_IsDependentCare", DbType:="Bit")>  _
+	Public Property IsDependentCare() As Global.System.Nullable(Of Boolean)
+		Get
+			Return Me._IsDependentCare
+		End Get
+		Set
+			If (Me._IsDependentCare.Equals(value) = false) Then
+				Me.SendPropertyChanging
+				Me._IsDependentCare = value
+				Me.SendPropertyChanged("IsDependentCare")
 			End If
 		End Set
 	End Property
