@@ -72,8 +72,8 @@ Partial Module Module_Main
         If query IsNot Nothing Then
             cmbBox.DataSource = query
 
-            cmbBox.DisplayMember = "Id"
-            cmbBox.ValueMember = "Description"
+            cmbBox.DisplayMember = "Description"
+            cmbBox.ValueMember = "Id"
         End If
     End Sub
 End Module

@@ -138,18 +138,18 @@ Partial Module Module_PrintChecks
                             If Not lst_PR_TaxDepositPayeeInformation Is Nothing Then
                                 If blnPrintAddress Then
                                     r.Y = p + LineHeightExtraSpace + 130
-                                    C1PdfDocument1.DrawString(lst_PR_TaxDepositPayeeInformation.Line1 & "", AddressFont, Brushes.Black, r, sf)
+                                    C1PdfDocument1.DrawString(lst_PR_TaxDepositPayeeInformation.AddressLine1 & "", AddressFont, Brushes.Black, r, sf)
 
                                     r.Y = p + LineHeightExtraSpace + 140
-                                    C1PdfDocument1.DrawString(lst_PR_TaxDepositPayeeInformation.Line2 & "", AddressFont, Brushes.Black, r, sf)
+                                    C1PdfDocument1.DrawString(lst_PR_TaxDepositPayeeInformation.AddressLine2 & "", AddressFont, Brushes.Black, r, sf)
                                     r.Y = p + LineHeightExtraSpace + 150
-                                    C1PdfDocument1.DrawString(lst_PR_TaxDepositPayeeInformation.Line3 & "", AddressFont, Brushes.Black, r, sf)
+                                    C1PdfDocument1.DrawString(lst_PR_TaxDepositPayeeInformation.AddressLine3 & "", AddressFont, Brushes.Black, r, sf)
                                 End If
                             End If
 
                             r.X = i + 30
                             r.Y = p + LineHeightExtraSpace + 175
-                            C1PdfDocument1.DrawString("For:" & lst_Main_CheckRegister.Descr & "", AddressFont, Brushes.Black, r, sf)
+                            C1PdfDocument1.DrawString("For:" & lst_Main_CheckRegister.MemoCheck & "", AddressFont, Brushes.Black, r, sf)
 
                             ' k is the top of the first stub, at Y 250. The company block there
                             ' repeats on the second stub at Y 511.

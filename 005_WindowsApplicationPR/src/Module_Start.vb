@@ -21,8 +21,7 @@ Module Module_Start
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
         Dim frmMain As MainFormPR = CreateMainForm(args)
-        CreateCompanyDatabase(frmMain.m_strConnectionString)
-        AddDefaultDescriptions(frmMain.m_strConnectionString)
+        PrepareCompany(frmMain)
         Application.Run(frmMain)
     End Sub
 
@@ -42,6 +41,18 @@ Module Module_Start
         If args.Length > 10 Then frm.m_UserID = CLng(args(10))
         Return frm
     End Function
+
+    ''' <summary>
+    ''' The company the main window opens, made ready as the jobs find it: its database, the
+    ''' payroll's default descriptions and the company's folder for the files the printing writes.
+    ''' </summary>
+    Friend Sub PrepareCompany(ByVal frm As MainFormPR)
+        CreateCompanyDatabase(frm.m_strConnectionString)
+        AddDefaultDescriptions(frm.m_strConnectionString)
+        If Not String.IsNullOrEmpty(frm.m_strDatabasePath) AndAlso Not String.IsNullOrEmpty(frm.m_strMyCompanyID) Then
+            IO.Directory.CreateDirectory(IO.Path.Combine(frm.m_strDatabasePath, frm.m_strMyCompanyID, "Cache"))
+        End If
+    End Sub
 
     ''' <summary>
     ''' Creates the company database from the data model when its file is absent. A database made
@@ -67,16 +78,19 @@ Module Module_Start
     ''' The descriptions the code names by number (PR_PayTypeDefault, PR_DeductionDefault,
     ''' PR_TaxDepositTypeDefault, the fixed pay types up to 14 and deductions up to 25) and a pay
     ''' type for each pay description, written once into a company database whose payroll
-    ''' descriptions are still empty (another program may have made the database).
+    ''' descriptions are still empty (another program may have made the database). The tax deposit
+    ''' screen lists its kinds by name: the two combined state deposits come second and third, the
+    ''' federal electronic deposit fourth (its default).
     ''' </summary>
     Friend Sub AddDefaultDescriptions(ByVal strConnectionString As String)
         Dim descriptions As String() = {"1 Regular Pay", "1 Vacation Pay", "1 Sick Pay", "1 Holiday Pay", "1 Cash Tips", "1 Charge Tips",
             "1 Allocated Tips", "1 Bonus", "1 Fringe Benefits", "1 Commission", "1 Salary", "1 Other Pay", "1 Overtime", "1 Double Time",
             "2 Federal Withholding", "2 Social Security", "2 Medicare", "2 Employer FICA", "2 FUTA", "2 State Withholding",
             "2 State Other", "2 Local", "2 Other Local", "2 Student Loan Repayment", "2 Medicare Exempt", "",
-            "3 Federal Tax", "3 FICA", "3 FUTA", "3 Agricultural", "3 State Withholding", "3 State Other", "3 SUI",
-            "3 Other Employment Tax", "3 Local", "3 Other Local", "", "3 Federal Electronic Deposit", "3 FUTA Electronic Deposit",
-            "3 State Electronic Deposit"}
+            "3 Federal Tax Deposit", "3 Social Security and Medicare", "3 Unemployment (FUTA)", "3 Agricultural Tax Deposit",
+            "3 State Withholding", "3 State Other", "3 State Unemployment (SUI)", "3 State Other Employment Tax", "3 Local Tax",
+            "3 Other Local Tax", "3 Combined State Payment", "3 Federal Electronic Deposit", "3 Unemployment Electronic Deposit (FUTA)",
+            "3 Combined State Electronic Deposit"}
         Using db As New MyDatabaseContext(strConnectionString)
             If db.PR_Descriptions.Any Then Exit Sub
             For i As Integer = 0 To descriptions.Length - 1

@@ -8,7 +8,8 @@ Public Enum AME_Form
     _PR_CustomReport = 6
     _PR_TaxDepositPayee = 7
     frmCheckRegister = 8
-    frmCheckRegisterWithdrawals = 9
+    ' The checks of one account to print: the query the print screen asks for.
+    frmCheckRegisterWithdrawals = _PR_PrintCheck
     _PR_PayType = _PR_PayTypes
     _PR_Employees = _PR_Employee
 End Enum

@@ -20,8 +20,7 @@ Public Class Company
     Public Sub New(Optional ByVal states As String = "California,New York")
         Main = Module_Start.CreateMainForm({"CO1", ConnectionString, "0", Folder & Path.DirectorySeparatorChar, "2027-12-31",
                                             Utility.g_strMainDefaultAmeVersion, "CUST1", states, "NNNNNNNNNNNNN", "Sample Company", "1"})
-        Module_Start.CreateCompanyDatabase(Main.m_strConnectionString)
-        Module_Start.AddDefaultDescriptions(Main.m_strConnectionString)
+        Module_Start.PrepareCompany(Main)
         Main.Show()
         Application.DoEvents()
     End Sub
@@ -38,6 +37,43 @@ Public Class Company
 
     Public Function Context() As MyDatabaseContext
         Return New MyDatabaseContext(ConnectionString)
+    End Function
+
+    ''' <summary>The company's own record, as the program that sets up companies keeps it.</summary>
+    Public Sub AddBusiness()
+        Using db = Context()
+            Dim address As New Main_AddressInfo With {.Address1 = "100 Main St", .Address2 = "", .City = "Erie", .State = "PA", .Zip = "16501", .Phone = "(814) 555-0100", .Email = ""}
+            db.Main_BusinessInfo.InsertOnSubmit(New Main_BusinessInfo With {.Id = 1, .BusinessID = "CO1", .BusinessName = "Sample Company", .FederalID = "12-3456789",
+                                                                             .OwnerName = "Pat Owner", .Main_AddressInfo = address})
+            db.SubmitChanges()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs a job that ends by showing a PDF in the program's viewer, and returns the text of that
+    ''' PDF (copied before the job deletes it); answer handles the job's other windows.
+    ''' </summary>
+    Public Shared Function PrintedText(ByVal answer As Action(Of Form), ByVal job As Action) As String
+        Dim copy As String = Path.GetTempFileName()
+        Dim shown As Boolean = False
+        Answering(Sub(f)
+                      If TypeOf f Is PR_PdfView Then
+                          File.Copy(DirectCast(f, PR_PdfView).fileName.Replace("\", "/"), copy, True)
+                          shown = True
+                          f.Close()
+                      Else
+                          answer(f)
+                      End If
+                  End Sub, job)
+        Assert.True(shown)
+        Try
+            Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & copy & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim text = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return text
+        Finally
+            File.Delete(copy)
+        End Try
     End Function
 
     Public Function Checks() As List(Of Main_CheckRegister)
