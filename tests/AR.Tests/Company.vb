@@ -22,6 +22,9 @@ Public Class Company
     Public ReadOnly Replies As New Queue(Of DialogResult)
 
     Public Sub New()
+        ' The program is run in a US locale (README: LANG=en_US.UTF-8); its amounts are shown as
+        ' currency text and read back with US rules.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Directory.CreateDirectory(Folder)
         ConnectionString = "Data Source=" & Path.Combine(Folder, "01", "MyDatabase.sdf")
         Main = Program.CreateMainForm({"01", ConnectionString, "0", Folder & Path.DirectorySeparatorChar, Today.AddYears(1).ToString("MM/dd/yyyy"),
