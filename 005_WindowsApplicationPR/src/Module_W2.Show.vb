@@ -49,10 +49,12 @@ Partial Module Module_W2
                 If emp Is Nothing Then Exit Sub
                 setText("txtEmployeeFName", emp.FName & " " & emp.MInitial)
                 setText("txtEmployeeLName", emp.LName & "")
-                If emp.Main_AddressInfo IsNot Nothing Then
-                    setText("txtEmployeeAddress1", emp.Main_AddressInfo.Address1 & "")
-                    setText("txtEmployeeAddress2", emp.Main_AddressInfo.Address2 & "")
-                    setText("txtEmployeeAddress3", emp.Main_AddressInfo.City & ", " & emp.Main_AddressInfo.State & " " & emp.Main_AddressInfo.Zip)
+                ' Read by its id: a context without tracking loads no linked rows.
+                Dim address = (From a In db.Main_AddressInfo Where a.Id = emp.IdAddress).FirstOrDefault
+                If address IsNot Nothing Then
+                    setText("txtEmployeeAddress1", address.Address1 & "")
+                    setText("txtEmployeeAddress2", address.Address2 & "")
+                    setText("txtEmployeeAddress3", address.City & ", " & address.State & " " & address.Zip)
                 End If
                 Dim intYear As Integer = g_Year
                 Dim w2 = (From x In db.PR_W2Information Where x.EmpID = lngEmployeeId And x.Year = intYear).FirstOrDefault

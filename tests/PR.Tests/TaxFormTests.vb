@@ -178,6 +178,33 @@ Public Class TaxFormTests
         Assert.Contains("$12,000.00   $1,200.00", text)
     End Sub
 
+    <Fact>
+    Public Sub FormW2c_StartsFromTheChosenEmployeesW2OfTheYear_AndPrintsTheCorrection()
+        Dim rivera = co.AddEmployee("1", "Rivera", "CA")
+        AddW2(rivera, 2024, 36000D, 3600D, 1080D)
+        AddW2(rivera, 2023, 30000D, 3000D, 900D)
+        co.ChoosePeriod(co.FederalTab, 2024, 4)
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Dim w2c = DirectCast(f, PR_W2c_23)
+                                                  ' The employee is picked in the grid at the top.
+                                                  w2c.C1FlexGrid6(0, 1) = rivera
+                                                  shown = TaxFormCompany.Shown(f, "txtEmployeeLName", "txtEmployeeAddress1", "txtFederalID", "txtField1", "txtField2", "txtField3")
+                                                  ' Box 1 as it was first reported, beside its correction.
+                                                  w2c.TextBox6.Text = "35,000.00"
+                                                  f.BeginInvoke(Sub()
+                                                                    w2c.ActPrint.PerformClick()
+                                                                    w2c.ActCancel.PerformClick()
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, FederalButton(10)))
+
+        Assert.Equal({"Rivera", "5 Elm St", "123456789", "36,000.00", "3,600.00", "36,000.00"}, shown)
+        Assert.Contains("Rivera", text)
+        Assert.Contains("35,000.00", text)
+        Assert.Contains("36,000.00", text)
+    End Sub
+
     ''' <summary>Which screen a federal button opens for a year (and quarter): each year has its own version of the return.</summary>
     <Theory>
     <InlineData(3, 2021, 4, "PR_940_20")>
