@@ -205,6 +205,44 @@ Public Class TaxFormTests
         Assert.Contains("36,000.00", text)
     End Sub
 
+    ''' <summary>A 1099 of the year from payroll, as the 1099 processing saves it (its type, the total paid and the federal tax withheld).</summary>
+    Private Sub Add1099(ByVal year As Integer, ByVal type As String, ByVal total As Decimal, ByVal federal As Decimal)
+        Using db = co.Context()
+            db.Main_1099.InsertOnSubmit(New Main_1099 With {.Year = year, .VendorID = 1, .Type1099 = type, .BoxNumber = "1", .Payroll = True,
+                                                            .TotalAmount = total, .FederalAmount = federal, .CreateDate = Date.Today})
+            db.SubmitChanges()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Form1096_TotalsTheYears1099sOfAtLeast600_AndPrintsThem()
+        Dim type As String = Module_1099.list1099(0)
+        Add1099(2024, type, 12000D, 0D)
+        Add1099(2024, type, 650D, 65D)
+        Add1099(2024, type, 400D, 0D)
+        Add1099(2023, type, 5000D, 0D)
+        co.ChoosePeriod(co.FederalTab, 2024, 4)
+
+        Dim shown As New List(Of String())
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Dim form1096 = DirectCast(f, PR_1096_23)
+                                                  shown.Add(TaxFormCompany.Shown(f, "TextBox5", "TextBox6", "TextBox7"))
+                                                  f.BeginInvoke(Sub()
+                                                                    form1096.ActPrint.PerformClick()
+                                                                    ' Ticked, the 1099s under 600 count too.
+                                                                    form1096.CheckBox1.Checked = True
+                                                                    shown.Add(TaxFormCompany.Shown(f, "TextBox5", "TextBox6", "TextBox7"))
+                                                                    form1096.ActCancel.PerformClick()
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, DirectCast(FederalButton(14), C1.Win.C1Ribbon.RibbonMenu).Items(3)))
+
+        ' Number of forms, federal income tax withheld, total amount reported.
+        Assert.Equal({"2", "65", "12,650"}, shown(0))
+        Assert.Equal({"3", "65", "13,050"}, shown(1))
+        Assert.Contains("12,650", text)
+        Assert.Contains("Sample Payroll Co", text)
+    End Sub
+
     ''' <summary>Which screen a federal button opens for a year (and quarter): each year has its own version of the return.</summary>
     <Theory>
     <InlineData(3, 2021, 4, "PR_940_20")>
