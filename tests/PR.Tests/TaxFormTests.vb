@@ -243,6 +243,52 @@ Public Class TaxFormTests
         Assert.Contains("Sample Payroll Co", text)
     End Sub
 
+    <Fact>
+    Public Sub Form941_TotalsTheQuartersWithholdingAndMonthlyLiability_AndPrintsThem()
+        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2022, 3000D)
+        ' A farm worker is reported on the 943, not here.
+        PayMonthly(co.AddEmployee("2", "Chen", "CA", PR_EmployeeType._943), 2022, 1000D)
+        co.ChoosePeriod(co.FederalTab, 2022, 2)
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of PR_941_22)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox10", "TextBox87", "TextBox119", "TextBox151", "TextBox152")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, FederalButton(4)))
+
+        ' Line 3 federal income tax withheld; the liability of each month of the quarter (the
+        ' withholding with the employee's and employer's social security and Medicare) and of the
+        ' quarter.
+        Assert.Equal({"900.00", "759.00", "759.00", "759.00", "2,277.00"}, shown)
+        Assert.Contains("2,277", text)
+        Assert.Contains("Sample Payroll Co", text)
+    End Sub
+
+    <Fact>
+    Public Sub Form944_TotalsTheYearsWithholdingAndMonthlyLiability_AndPrintsThem()
+        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2024, 3000D)
+        co.ChoosePeriod(co.FederalTab, 2024, 4)
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of PR_944_24)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox10", "TextBox57", "TextBox62", "TextBox68", "TextBox69")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, FederalButton(7)))
+
+        ' Line 2 federal income tax withheld in the year; the liability of January, June and
+        ' December (the withholding with both halves of social security and Medicare) and of the year.
+        Assert.Equal({"3,600.00", "759.00", "759.00", "759.00", "9,108.00"}, shown)
+        Assert.Contains("9,108", text)
+    End Sub
+
     ''' <summary>Which screen a federal button opens for a year (and quarter): each year has its own version of the return.</summary>
     <Theory>
     <InlineData(3, 2021, 4, "PR_940_20")>
