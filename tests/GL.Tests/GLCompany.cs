@@ -1,0 +1,163 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using WindowsApplication_GL;
+
+namespace GL.Tests
+{
+    /// <summary>
+    /// A throw-away company "01" in a temporary folder, started the way GL starts: the settings
+    /// file AMEConfigSettings.xml in the working folder names the data folder, the company
+    /// database is created from the data model, and frmGLMain is built with its six arguments.
+    /// The company has a chart of accounts in twelve groups and one checking account on 1010.
+    /// </summary>
+    public class GLCompany : IDisposable
+    {
+        public readonly string Folder;
+        public readonly string ConnectionString;
+        public readonly frmGLMain Main;
+        private readonly string oldDirectory;
+
+        public GLCompany()
+        {
+            oldDirectory = Environment.CurrentDirectory;
+            Folder = Path.Combine(Path.GetTempPath(), "gl-tests-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(Path.Combine(Folder, "Companies", "01"));
+            CopyFolder(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reports"), Path.Combine(Folder, "Reports"));
+            File.WriteAllText(Path.Combine(Folder, "AMEConfigSettings.xml"),
+                "<?xml version=\"1.0\" encoding=\"utf-8\"?><AMEConfigSettings><gl_table_dbs>" + Folder + "/Companies/</gl_table_dbs></AMEConfigSettings>");
+            Environment.CurrentDirectory = Folder;
+
+            ConnectionString = "Data Source=" + Folder + "/Companies/01/MyDatabase.sdf";
+            using (MyDatabaseContext db = new MyDatabaseContext(ConnectionString))
+            {
+                db.CreateDatabase();
+                SeedChartOfAccounts(db);
+            }
+
+            frmGLMain main = null;
+            Answering(() => main = new frmGLMain("01", ConnectionString, "1", Folder + "/Companies/", "", "GL"));
+            Main = main;
+            // What Setup > Report Options > General Options stores: a December year end.
+            using (MyDatabaseContext db = Db())
+            {
+                db.GL_Setup.Single().BusinessYearEnd = "12";
+                db.SubmitChanges();
+            }
+        }
+
+        private static void SeedChartOfAccounts(MyDatabaseContext db)
+        {
+            var groups = new (string name, double from, double to)[]
+            {
+                ("Cash", 1000, 1399), ("Accounts Receivable", 1400, 1599), ("Inventory and Fixed Assets", 1600, 1999),
+                ("Accounts Payable", 2000, 2499), ("Other Liabilities", 2500, 2699), ("Capital", 2700, 2999),
+                ("Sales", 3000, 3999), ("Other Income", 4000, 4999), ("Cost of Sales", 5000, 6999),
+                ("Payroll Expenses", 7000, 7499), ("Operating Expenses", 7500, 7999), ("Other Expenses", 8000, 9999)
+            };
+            foreach (var g in groups)
+                db.GL_GroupChartOfAccounts.InsertOnSubmit(new GL_GroupChartOfAccounts
+                {
+                    HeaderName = g.name, TotalName = "Total " + g.name, HeaderAccount = g.from, TotalAccount = g.to,
+                    SubGroup = false, ConsolidateThru = 0
+                });
+            db.SubmitChanges();
+            var accounts = new (double number, string name, int group)[]
+            {
+                (1010, "Cash - General", 1), (2720, "Retained Earnings", 6), (3010, "Sales", 7),
+                (5010, "Cost of Goods Sold", 9), (7510, "Rent", 11)
+            };
+            foreach (var a in accounts)
+                db.GL_ChartOfAccounts.InsertOnSubmit(new GL_ChartOfAccounts
+                {
+                    AccountNumber = a.number, AccountName = a.name, IdGroup = a.group, AccountActive = true,
+                    AccountCashFlow = 0, AccountConsolidateThru = 0, AccountType = 0
+                });
+            db.SubmitChanges();
+            db.Main_CheckingAccounts.InsertOnSubmit(new Main_CheckingAccounts
+            {
+                BankName = "First Bank", AccountNumber = "123456789", RoutingNumber = "021000021", LastCheckNumber = 1000,
+                IdChartOfAccounts = db.GL_ChartOfAccounts.Single(c => c.AccountNumber == 1010).Id, AccountBalance = 0,
+                AccountType = 0, CheckFormatAP = 1, CheckMICR = false, CheckPrintDollarSign = true, OldAccountID = "01"
+            });
+            db.SubmitChanges();
+
+            // A sale of 1,000 received in cash on 15 June 2026 and rent of 400 paid the same day.
+            PostEntry(db, new DateTime(2026, 6, 15), "Cash sale", 1010, 3010, 1000m);
+            PostEntry(db, new DateTime(2026, 6, 15), "June rent", 7510, 1010, 400m);
+        }
+
+        private static void PostEntry(MyDatabaseContext db, DateTime date, string description, double debit, double credit, decimal amount)
+        {
+            GL_Ledger ledger = new GL_Ledger { EntryDate = date, VendorItemDesc = description, TotalAmount = amount, CheckNumber = "", CreateDate = date };
+            db.GL_Ledger.InsertOnSubmit(ledger);
+            db.SubmitChanges();
+            db.GL_LedgerDetails.InsertOnSubmit(new GL_LedgerDetails { IdLedger = ledger.Id, IdAccount = db.GL_ChartOfAccounts.Single(c => c.AccountNumber == debit).Id, Amount = amount, Credit = false, Cleared = false, IdDepartment = 0 });
+            db.GL_LedgerDetails.InsertOnSubmit(new GL_LedgerDetails { IdLedger = ledger.Id, IdAccount = db.GL_ChartOfAccounts.Single(c => c.AccountNumber == credit).Id, Amount = amount, Credit = true, Cleared = false, IdDepartment = 0 });
+            db.SubmitChanges();
+        }
+
+        public MyDatabaseContext Db() => new MyDatabaseContext(ConnectionString);
+
+        public long AccountId(double number)
+        {
+            using (MyDatabaseContext db = Db())
+                return db.GL_ChartOfAccounts.Single(c => c.AccountNumber == number).Id;
+        }
+
+        /// <summary>Runs a job, closing any modal window it opens (message boxes, previews).</summary>
+        public static void Answering(Action job)
+        {
+            using (Timer timer = new Timer { Interval = 150 })
+            {
+                timer.Tick += (sender, e) => Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList().ForEach(f => f.Close());
+                timer.Start();
+                job();
+            }
+        }
+
+        /// <summary>Calls a method of a GL screen as its control would (a handler, a builder).</summary>
+        public static object Call(object target, string method, params object[] args)
+        {
+            MethodInfo m = target.GetType().GetMethods(BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public)
+                .First(x => x.Name == method && x.GetParameters().Length == args.Length);
+            try { return m.Invoke(target, args); }
+            catch (TargetInvocationException e) { throw e.InnerException; }
+        }
+
+        /// <summary>A control or field of a GL screen.</summary>
+        public static T Field<T>(object target, string name)
+        {
+            for (Type t = target.GetType(); t != null; t = t.BaseType)
+            {
+                FieldInfo f = t.GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public);
+                if (f != null) return (T)f.GetValue(target);
+            }
+            throw new MissingFieldException(target.GetType().Name, name);
+        }
+
+        private static void CopyFolder(string from, string to)
+        {
+            Directory.CreateDirectory(to);
+            foreach (string file in Directory.GetFiles(from))
+                File.Copy(file, Path.Combine(to, Path.GetFileName(file)), true);
+            foreach (string dir in Directory.GetDirectories(from))
+                CopyFolder(dir, Path.Combine(to, Path.GetFileName(dir)));
+        }
+
+        public void Dispose()
+        {
+            Main?.Dispose();
+            Environment.CurrentDirectory = oldDirectory;
+            try { Directory.Delete(Folder, true); } catch (IOException) { }
+        }
+    }
+
+    [CollectionDefinition("GL company")]
+    public class GLCompanyCollection : ICollectionFixture<GLCompany>
+    {
+    }
+}

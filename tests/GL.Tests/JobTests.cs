@@ -1,0 +1,120 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using C1.C1Report;
+using C1.Win.C1FlexGrid;
+using C1.Win.C1Input;
+using C1.Win.C1List;
+using WindowsApplication_GL.Business_Layer;
+using WindowsApplication_GL.Presentation_Layer;
+
+namespace GL.Tests
+{
+    /// <summary>
+    /// One test a job of GL's ribbon, each through the screen the ribbon opens, on the company of
+    /// GLCompany: the start, check writing, journals, the trial balance and the income statement.
+    /// </summary>
+    [Collection("GL company")]
+    public class JobTests
+    {
+        private readonly GLCompany company;
+
+        public JobTests(GLCompany company)
+        {
+            this.company = company;
+        }
+
+        [Fact]
+        public void Start_GivesANewCompanyItsSetupJournalsAndYearEndClose()
+        {
+            Assert.NotNull(company.Main);
+            using (MyDatabaseContext db = company.Db())
+            {
+                Assert.Single(db.GL_Setup);
+                Assert.Contains(db.GL_Journal, j => j.JournalID == "GJ");
+                Assert.Equal(new DateTime(DateTime.Today.Year, 12, 31), db.GL_YearEndClose.Single().Date);
+            }
+            Assert.Equal("Reports/", VeltaTec.reportPath);
+            Assert.Equal(company.Folder + "/Companies/01/BankRec/", VeltaTec.bankRecPath);
+        }
+
+        [Fact]
+        public void CheckWriting_SavesABalancedEntryAndTakesTheCheckFromTheBank()
+        {
+            frmAddNewGLCheck check = new frmAddNewGLCheck(0);
+            GLCompany.Field<C1Combo>(check, "cmbVendorName").Text = "Acme Supplies";
+            GLCompany.Field<C1TextBox>(check, "txtDescription").Text = "Office supplies";
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(check, "grdDebit");
+            grid.Rows.Count = 3;
+            grid[1, "accountNumber"] = "5010";
+            grid[1, "accountName"] = "Cost of Goods Sold";
+            grid[1, "accountAmount"] = "250.00";
+            grid[1, "description"] = company.AccountId(5010).ToString();
+            GLCompany.Field<C1TextBox>(check, "txtDebitTotalAmount").Text = "250.00";
+
+            GLCompany.Answering(() => GLCompany.Call(check, "btnSave_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "Acme Supplies");
+                Assert.Equal("1001", ledger.CheckNumber);
+                var lines = db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id).ToList();
+                Assert.Equal(250m, lines.Single(d => d.Credit == false && d.IdAccount == company.AccountId(5010)).Amount);
+                Assert.Equal(250m, lines.Single(d => d.Credit == true && d.IdAccount == company.AccountId(1010)).Amount);
+                Main_CheckingAccounts bank = db.Main_CheckingAccounts.Single();
+                Assert.Equal(-250m, bank.AccountBalance);
+                Assert.Equal(1001, bank.LastCheckNumber);
+                Assert.Single(db.Main_CheckRegister, r => r.CheckNumber == "1001");
+            }
+            check.Dispose();
+        }
+
+        [Fact]
+        public void Journals_AddsTheJournalTypedOnTheAddScreen()
+        {
+            frmAddNewGLJournal add = new frmAddNewGLJournal();
+            GLCompany.Field<C1TextBox>(add, "txtJournalID").Text = "11";
+            GLCompany.Field<C1TextBox>(add, "txtJournalName").Text = "Payroll Journal";
+
+            GLCompany.Answering(() => GLCompany.Call(add, "btnOk_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+                Assert.Equal("Payroll Journal", db.GL_Journal.Single(j => j.JournalID == "11").JournalName);
+        }
+
+        [Fact]
+        public void TrialBalance_ShowsTheBalanceOfEachAccountAndPrintsIt()
+        {
+            frmReportTrialBalanceNew report = new frmReportTrialBalanceNew();
+            GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+            ReportOptions options = new ReportOptions { endDate = new DateTime(2026, 6, 30), optionsChosen = "" };
+
+            var rows = (List<ReportTrialBalanceTable>)GLCompany.Call(report, "buildDataForTrialBalanceReport", options);
+
+            Assert.Equal("600.00", rows.Single(r => r.accountNumberStr == "1010").ytdAmountStr.Trim());
+            Assert.Equal("400.00", rows.Single(r => r.accountNumberStr == "7510").ytdAmountStr.Trim());
+            string pdf = Path.Combine(company.Folder, "trial-balance.pdf");
+            C1Report layout = new C1Report();
+            layout.Load(VeltaTec.reportPath + VeltaTec.trialBalanceNewFileName + VeltaTec.fileExtensionXml, VeltaTec.trialBalanceNewReportName);
+            layout.DataSource.Recordset = rows;
+            layout.RenderToFile(pdf, FileFormatEnum.PDF);
+            Assert.True(new FileInfo(pdf).Length > 0);
+        }
+
+        [Fact]
+        public void IncomeStatement_ShowsSalesAndExpensesOfThePeriodAndTheirNetIncome()
+        {
+            frmReportPLNew report = new frmReportPLNew();
+            GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+            ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), optionsChosen = "IS1|" };
+            GLCompany.Call(report, "GetAllAccountEntries", options);
+
+            var rows = (List<ReportPLTable>)GLCompany.Call(report, "buildDataForPLReport", options);
+
+            Assert.Equal(1000m, rows.Single(r => r.accountName.Trim() == "Sales" && r.fromToAccountTotal != 0).fromToAccountTotal);
+            Assert.Equal(400m, rows.Single(r => r.accountName.Trim() == "Rent").fromToAccountTotal);
+            Assert.Contains(rows, r => r.fromToAccountTotal == 600m);
+        }
+    }
+}

@@ -1,0 +1,74 @@
+using System;
+using System.Linq;
+using C1.Win.C1Input;
+using WindowsApplication_GL.Business_Layer;
+using WindowsApplication_GL.Presentation_Layer;
+
+namespace GL.Tests
+{
+    /// <summary>
+    /// The rules the report jobs rest on: how the readers hand the postings to the statements, the
+    /// report codes the option screens pass to their viewers, and an add screen's input check.
+    /// </summary>
+    [Collection("GL company")]
+    public class RuleTests
+    {
+        private readonly GLCompany company;
+
+        public RuleTests(GLCompany company)
+        {
+            this.company = company;
+        }
+
+        [Fact]
+        public void IncomeStatementPostings_AreKeyedByAccountIdWithCreditsNegative()
+        {
+            var rows = new GLController().populatePLTable(new ReportOptions
+            {
+                startAccountNumber = 3000, endAccountNumber = 9999, startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30)
+            });
+
+            Assert.Equal(-1000m, rows.Single(r => r.accountNumber == company.AccountId(3010)).fromToAccountTotal);
+            Assert.Equal(400m, rows.Single(r => r.accountNumber == company.AccountId(7510)).ytdAccountTotal);
+        }
+
+        [Fact]
+        public void AccountActivity_ReadsOnlyTheOneAccountNamed()
+        {
+            var rows = new GLController().populateAccountActivityTable(new ReportOptions
+            {
+                startAccountNumber = 7510, startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30)
+            });
+
+            Assert.Equal("June rent", rows.Single().description);
+            Assert.Equal(400m, rows.Single().debitAmount);
+        }
+
+        [Theory]
+        [InlineData(false, false, false, "IS1|")]
+        [InlineData(true, true, false, "IS4|")]
+        [InlineData(false, false, true, "IS1|IS5|")]
+        public void IncomeStatementOptions_NameTheLayoutCodesTheViewerPrints(bool yearToDate, bool noPercentages, bool schedule, string expected)
+        {
+            frmPLReportOptionsNew options = new frmPLReportOptionsNew();
+            GLCompany.Field<System.Windows.Forms.CheckBox>(options, "chkBoxPrintPLYearToDate").Checked = yearToDate;
+            GLCompany.Field<System.Windows.Forms.CheckBox>(options, "chkBoxEliminatePercentageSign").Checked = noPercentages;
+            GLCompany.Field<System.Windows.Forms.CheckBox>(options, "chkBoxPrintSupportingSchedule").Checked = schedule;
+
+            Assert.Equal(expected, GLCompany.Call(options, "getTheOptionsChosen"));
+        }
+
+        [Fact]
+        public void JournalAdd_RefusesAnIdThatIsNotANumber()
+        {
+            frmAddNewGLJournal add = new frmAddNewGLJournal();
+            GLCompany.Field<C1TextBox>(add, "txtJournalID").Text = "XJ";
+            GLCompany.Field<C1TextBox>(add, "txtJournalName").Text = "Wrong Journal";
+
+            GLCompany.Answering(() => GLCompany.Call(add, "btnOk_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+                Assert.DoesNotContain(db.GL_Journal, j => j.JournalName == "Wrong Journal");
+        }
+    }
+}
