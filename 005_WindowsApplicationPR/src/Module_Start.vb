@@ -44,13 +44,18 @@ Module Module_Start
 
     ''' <summary>
     ''' The company the main window opens, made ready as the jobs find it: its database, the
-    ''' payroll's default descriptions and the company's folder for the files the printing writes.
+    ''' payroll's default descriptions, the company's folder for the files the printing writes and
+    ''' its payroll options file.
     ''' </summary>
     Friend Sub PrepareCompany(ByVal frm As MainFormPR)
         CreateCompanyDatabase(frm.m_strConnectionString)
         AddDefaultDescriptions(frm.m_strConnectionString)
         If Not String.IsNullOrEmpty(frm.m_strDatabasePath) AndAlso Not String.IsNullOrEmpty(frm.m_strMyCompanyID) Then
             IO.Directory.CreateDirectory(IO.Path.Combine(frm.m_strDatabasePath, frm.m_strMyCompanyID, "Cache"))
+            ' The company's payroll options, from the program's template, as the setup screen
+            ' reads and saves them.
+            Dim strConfig As String = frm.m_strDatabasePath & frm.m_strMyCompanyID & g_ConfigurationEXT
+            If Not IO.File.Exists(strConfig) Then IO.File.WriteAllText(strConfig, My.Resources.PR_Configs)
         End If
     End Sub
 

@@ -122,9 +122,10 @@ Friend Class PR_SetupForm
             ' The state is saved as GetStateIndex of the shown text, not its position in the list.
             ' On load, GetCustomerStateIndex turns it back into a position.
             info.Elements(XName.Get("ScreenOption13")).Value = CStr(GetStateIndex(Me.ComboBox3.Text))
-            info.Elements(XName.Get("ScreenOption14")).Value = CStr(IIf(Me.CheckBox10.Checked = True, "True", "False"))
-            info.Elements(XName.Get("ScreenOption15")).Value = CStr(IIf(Me.CheckBox11.Checked = True, "True", "False"))
-            info.Elements(XName.Get("ScreenOption16")).Value = CStr(IIf(Me.CheckBox12.Checked = True, "True", "False"))
+            info.Elements(XName.Get("ScreenOption14")).Value = CStr(GetStateIndex(Me.ComboBox3.Text))
+            info.Elements(XName.Get("ScreenOption15")).Value = CStr(IIf(Me.CheckBox10.Checked = True, "True", "False"))
+            info.Elements(XName.Get("ScreenOption16")).Value = CStr(IIf(Me.CheckBox11.Checked = True, "True", "False"))
+            info.Elements(XName.Get("ScreenOption17")).Value = CStr(IIf(Me.CheckBox12.Checked = True, "True", "False"))
         Next
 
         doc.Save(Utility.g_strDatabasePath & Utility.g_strMyCompanyID & g_ConfigurationEXT)

@@ -4,6 +4,8 @@ Partial Class PR_StateRatesLimitsSetup
     ' row's position): column 3 the rate of the year before, column 4 the rate of the year chosen.
     ' NewStateRates tells the save whether the year has no rates yet.
     Private Sub StateRatesRetrieveInfomationFromDB()
+        ' The state's table of rows first (AddNewRates saves one rate a row of it).
+        PrepareTableForState()
         Try
             Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ObjectTrackingEnabled = False
