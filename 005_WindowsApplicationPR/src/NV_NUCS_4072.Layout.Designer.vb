@@ -35,6 +35,7 @@ Partial Class NV_NUCS_4072
         Me.TextBox27 = New TextBox()
         Me.pnlFields = New Panel()
         Me.pnlButtons = New FlowLayoutPanel()
+        Me.ActCancel = New C1.Win.C1Input.C1Button()
         Me.SuspendLayout()
         Me.pnlFields.Dock = DockStyle.Fill
         Me.pnlFields.AutoScroll = True
@@ -119,6 +120,11 @@ Partial Class NV_NUCS_4072
         Me.pnlButtons.Dock = DockStyle.Bottom
         Me.pnlButtons.FlowDirection = FlowDirection.RightToLeft
         Me.pnlButtons.Height = 40
+        Me.ActCancel.Name = "ActCancel"
+        Me.ActCancel.Text = "Exit"
+        Me.ActCancel.DialogResult = DialogResult.Cancel
+        Me.ActCancel.Size = New Size(90, 28)
+        Me.pnlButtons.Controls.Add(Me.ActCancel)
         Me.Controls.Add(Me.pnlFields)
         Me.Controls.Add(Me.pnlButtons)
         Me.ClientSize = New Size(700, 560)
@@ -134,4 +140,5 @@ Partial Class NV_NUCS_4072
     Friend WithEvents TextBox26 As TextBox
     Friend WithEvents pnlFields As Panel
     Private WithEvents pnlButtons As FlowLayoutPanel
+    Friend WithEvents ActCancel As C1.Win.C1Input.C1Button
 End Class

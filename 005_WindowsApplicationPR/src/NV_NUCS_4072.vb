@@ -26,6 +26,15 @@ Partial Friend Class NV_NUCS_4072
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
 
+    Private Sub NV_NUCS_4072_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.VisualStyle = g_ProgramVisualStyle
+        Call RetrieveInfomation()
+    End Sub
+
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
+        Me.Close()
+    End Sub
+
     Private Sub RetrieveInfomation()
 
         Dim dtEndDate As Date
