@@ -1,17 +1,14 @@
 Imports C1.C1Preview
-Imports C1.Win.C1FlexGrid
 
 ''' <summary>
-''' The receivables report viewer. The screen that opens it sets g_ReportIndex and the report's
-''' parameters in g_ReportParameters (each report reads its own layout of them), and hands over a
-''' grid in fgTemp1, a list of selected Ids in m_lstSelectedIDs or a period text in
-''' m_ReportTimePeriod where the report uses one. The report is laid out under the company header,
-''' its title and the preparer footer, and shown in the preview, from which it prints or is saved
-''' as PDF.
+''' The receivables report viewer (the shared ReportC1PrintDocumentForm). The screen that opens it
+''' sets g_ReportIndex and the report's parameters in g_ReportParameters (each report reads its own
+''' layout of them), and hands over a grid in fgTemp1, a list of selected Ids in m_lstSelectedIDs
+''' or a period text in m_ReportTimePeriod where the report uses one. The report is laid out under
+''' the company header, its title and the preparer footer, and shown in the preview, from which it
+''' prints or is saved as PDF.
 ''' </summary>
 Partial Friend Class AR_ReportC1PrintDocument
-    Private m_ReportPreparerBy As String = String.Empty
-    Friend fgTemp1 As C1FlexGrid = Nothing
     ''' <summary>
     ''' Ids of the records to print; Nothing or an empty list prints every record.
     ''' </summary>
@@ -25,14 +22,9 @@ Partial Friend Class AR_ReportC1PrintDocument
     Private Sub AR_ReportC1PrintDocument_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             Me.Cursor = Cursors.WaitCursor
-            C1PrintPreviewControl1.ToolBars.File.Open.Visible = False
             Dim hshPreparerInfo As New Hashtable
             GetPreparerInformation(hshPreparerInfo)
-            If hshPreparerInfo.ContainsKey(13) Then m_ReportPreparerBy = hshPreparerInfo.Item(13) & ""
-            C1PrintDocument1.Clear()
-            SetupPageHeaders(C1PrintDocument1)
-            SetupPageFooters(C1PrintDocument1)
-            C1PrintDocument1.Style.Font = New Font("Consolas", 9)
+            SetupDocument(g_strMyCompanyName, g_strMyCompanyID, If(hshPreparerInfo.ContainsKey(13), hshPreparerInfo.Item(13) & "", ""))
 
             ' Any other index produces pages with only the header and footer.
             Select Case g_ReportIndex
@@ -66,57 +58,11 @@ Partial Friend Class AR_ReportC1PrintDocument
             AMEMessageBoxShow(0, AME_Message_Type._Error, "The report could not be prepared." & vbCrLf & ex.Message)
         Finally
             Me.Cursor = Cursors.Default
-            C1PrintDocument1.PageLayout.PageSettings.LeftMargin = 0.5
-            C1PrintDocument1.PageLayout.PageSettings.RightMargin = 0.5
-            C1PrintDocument1.PageLayout.PageSettings.BottomMargin = 0.5
-            C1PrintDocument1.PageLayout.PageSettings.TopMargin = 0.5
-            ' Reflow composes the pages; DocumentStarting, DocumentEnded and the Escape cancel take
-            ' effect during this call.
-            C1PrintDocument1.Reflow()
+            ComposeDocument()
         End Try
     End Sub
 
 #Region "Page parts"
-    Private Sub SetupPageHeaders(ByVal doc As C1PrintDocument)
-        Dim rt As New RenderTable
-        rt.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Left
-        rt.Cells(0, 1).Style.TextAlignHorz = AlignHorzEnum.Center
-        rt.Cells(0, 2).Style.TextAlignHorz = AlignHorzEnum.Right
-        rt.CellStyle.Font = New Font("Consolas", 9)
-        rt.Cells(0, 0).Text = ""
-        ' The company name and ID go on separate lines in the centred header cell.
-        rt.Cells(0, 1).Text = g_strMyCompanyName & vbCrLf & g_strMyCompanyID & vbCrLf
-        rt.Cells(0, 2).Text = ""
-        doc.PageLayout.PageHeader = rt
-        doc.PageLayout.PageHeader.Style.Spacing.Bottom = "0.05"
-    End Sub
-
-    Private Sub SetupPageFooters(ByVal doc As C1PrintDocument)
-        Dim rt As New RenderTable
-        rt.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Left
-        rt.Cells(0, 1).Style.TextAlignHorz = AlignHorzEnum.Center
-        rt.Cells(0, 2).Style.TextAlignHorz = AlignHorzEnum.Right
-        rt.CellStyle.Font = New Font("Consolas", 9)
-        rt.Cells(0, 0).Text = ""
-        rt.Cells(0, 1).Text = CStr(IIf(m_ReportPreparerBy.Length > 0, "Prepared By " & m_ReportPreparerBy, ""))
-        rt.Cells(0, 2).Text = DateTime.Now.ToShortDateString
-        doc.PageLayout.PageFooter = rt
-        doc.PageLayout.PageFooter.Style.Spacing.Top = "0.05"
-    End Sub
-
-    Private Sub SetupReportTitle(ByVal doc As C1PrintDocument, ByVal strTitle As String, Optional ByVal SubTitle As String = "")
-        Me.Text = strTitle
-        Dim rp As New RenderParagraph
-        rp.Content.AddText(strTitle)
-        rp.Style.TextAlignHorz = AlignHorzEnum.Justify
-        rp.Style.Font = New Font("Consolas", 16)
-        doc.Body.Children.Add(rp)
-        If SubTitle.Length <> 0 Then
-            doc.Body.Children.Add(New RenderText(SubTitle))
-        End If
-        doc.Body.Children.Add(New RenderEmpty("0.25"))
-    End Sub
-
     ''' <summary>
     ''' A bold line that heads the table after it, such as a customer's name.
     ''' </summary>
@@ -167,46 +113,6 @@ Partial Friend Class AR_ReportC1PrintDocument
         End If
         doc.Body.Children.Add(rt)
         doc.Body.Children.Add(New RenderEmpty("0.15"))
-    End Sub
-
-    ''' <summary>
-    ''' Lays a grid out as a table: its visible columns, the caption rows first, then each visible
-    ''' row with the text the grid shows.
-    ''' </summary>
-    Private Sub AddGridTable(ByVal doc As C1PrintDocument, ByVal fg As C1FlexGrid)
-        Dim rt As New RenderTable
-        rt.CellStyle.Font = New Font("Consolas", 8)
-        Dim intRow As Integer = 0
-        For r As Integer = 0 To fg.Rows.Count - 1
-            If Not fg.Rows(r).Visible Then Continue For
-            Dim intCol As Integer = 0
-            For c As Integer = 0 To fg.Cols.Count - 1
-                If Not fg.Cols(c).Visible Then Continue For
-                rt.Cells(intRow, intCol).Text = fg.GetDataDisplay(r, c) & ""
-                intCol += 1
-            Next
-            If r < fg.Rows.Fixed Then rt.Rows(intRow).Style.FontBold = True
-            intRow += 1
-        Next
-        If fg.Rows.Fixed > 0 Then rt.RowGroups(0, fg.Rows.Fixed).PageHeader = True
-        doc.Body.Children.Add(rt)
-        doc.Body.Children.Add(New RenderEmpty("0.25"))
-    End Sub
-
-    Private Sub AR_ReportC1PrintDocument_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Cancel the report on Escape
-        If (C1PrintDocument1.BusyState And (e.KeyChar = CChar(ChrW(27)))) Then
-            C1PrintDocument1.Cancel = True
-            C1PrintPreviewControl1.PreviewPane.StatusText = "Preview canceled"
-        End If
-    End Sub
-
-    Private Sub C1PrintDocument1_DocumentStarting(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1PrintDocument1.DocumentStarting
-        C1PrintPreviewControl1.PreviewPane.StatusText = "Composing : " & "Press Escape to Cancel..."
-    End Sub
-
-    Private Sub C1PrintDocument1_DocumentEnded(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1PrintDocument1.DocumentEnded
-        C1PrintPreviewControl1.PreviewPane.StatusText = "Preview completed"
     End Sub
 #End Region
 
