@@ -658,6 +658,7 @@ Class SD_21
 
             ' The name is fixed, so each print overwrites the same SD_21.pdf in the company's PDF
             ' folder.
+            IO.Directory.CreateDirectory(DirectoryStr)
             C1PdfDocument1.Save(FileNameNow)
 
             ' The Finally block deletes this file as soon as this call returns, so the viewer must
