@@ -4,7 +4,7 @@ Partial Module Module_Main
 
 
   ''' <summary>
-  ''' Returns how many distinct employees flagged for SUI with this SUI code got a check between
+  ''' Returns how many distinct employees flagged for SUI with this SUI state (name or code) got a check between
   ''' the two dates, both ends included, and never counts EmpType 3.
   ''' </summary>
   Friend Function GetNumberOfEmployeesSubjecttoSUIForState(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal strState As String, Optional ByVal ClassEmployee As Integer = 0) As Integer
@@ -27,15 +27,14 @@ Partial Module Module_Main
           ' once.
           Dim qGet_Employees_SUI = (From ee In db.PR_EmployeeInfo
                               Join C In db.Main_CheckRegister On ee.Id Equals C.IdEmployee
-                              Where C.CheckDate >= datFirstDay.ToShortDateString _
-                                    And C.CheckDate <= datLastDay.ToShortDateString _
+                              Where C.CheckDate >= datFirstDay _
+                                    And C.CheckDate <= datLastDay _
                                     And ee.SUI _
-                                    And ee.SUICode = strState _
                                     And ee.EmpType <> 3 _
-                                    And ee.Class <> 1 _
-                                    And ee.Class <> 4 _
-                                    And ee.Class <> 5 _
-                              Select ee.Id).Distinct
+                                    And ee.Class.GetValueOrDefault <> 1 _
+                                    And ee.Class.GetValueOrDefault <> 4 _
+                                    And ee.Class.GetValueOrDefault <> 5 _
+                              Select ee.Id, ee.SUICode).Distinct.AsEnumerable.Where(Function(e) IsSameState(e.SUICode, strState))
 
           If qGet_Employees_SUI IsNot Nothing Then
             i = qGet_Employees_SUI.Count()
@@ -63,13 +62,12 @@ Partial Module Module_Main
         ' Employees with this main SUI state in the given class only
         Dim qGet_Employees_SUI = (From ee In db.PR_EmployeeInfo
                                 Join C In db.Main_CheckRegister On ee.Id Equals C.IdEmployee
-                                Where C.CheckDate >= datFirstDay.ToShortDateString _
-                                        And C.CheckDate <= datLastDay.ToShortDateString _
+                                Where C.CheckDate >= datFirstDay _
+                                        And C.CheckDate <= datLastDay _
                                         And ee.SUI _
-                                        And ee.SUICode = strState _
                                         And ee.EmpType <> 3 _
                                         And ee.Class = ClassEmployee _
-                                    Select ee.Id).Distinct
+                                    Select ee.Id, ee.SUICode).Distinct.AsEnumerable.Where(Function(e) IsSameState(e.SUICode, strState))
 
         If qGet_Employees_SUI IsNot Nothing Then
           i = qGet_Employees_SUI.Count()

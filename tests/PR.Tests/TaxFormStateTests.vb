@@ -58,7 +58,8 @@ Public Class TaxFormStateTests
     ''' <summary>
     ''' A quarter's unemployment wages are those of the checks dated in it, from its first day to its
     ''' last: a check of March 31 belongs to the first quarter and only uses up the year's wage
-    ''' base, one of July 1 to the third.
+    ''' base, one of July 1 to the third. Each month counts the employees of the state (the
+    ''' employee's SUI state is its code, MO) paid in it.
     ''' </summary>
     <Fact>
     Public Sub MissouriMODES_TakesTheChecksOfTheQuartersDays_UpToTheYearsWageBase()
@@ -76,12 +77,13 @@ Public Class TaxFormStateTests
         Dim shown As String() = Nothing
         OpenReturn("Missouri", 3, 2024, 2, Sub(f)
                                                 Assert.IsType(Of MODES)(f)
-                                                shown = TaxFormCompany.Shown(f, "TextBox7", "TextBox9", "TextBox8", "TextBox10")
+                                                shown = TaxFormCompany.Shown(f, "TextBox16", "TextBox17", "TextBox18", "TextBox7", "TextBox9", "TextBox8", "TextBox10")
                                                 f.BeginInvoke(Sub() TaxFormCompany.Click(f, "ActCancel"))
                                             End Sub)
 
-        ' Total wages 6,000 + 2,500; taxable: Rivera 4,500 left of the 10,500 base, Chen 2,500;
+        ' Employees paid in April, May and June (Rivera each month, Chen on April 1 and June 30);
+        ' total wages 6,000 + 2,500; taxable: Rivera 4,500 left of the 10,500 base, Chen 2,500;
         ' the excess; the contribution at 2.376%.
-        Assert.Equal({"8,500.00", "7,000.00", "1,500.00", "166.32"}, shown)
+        Assert.Equal({"2", "1", "2", "8,500.00", "7,000.00", "1,500.00", "166.32"}, shown)
     End Sub
 End Class
