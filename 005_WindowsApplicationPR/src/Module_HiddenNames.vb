@@ -182,7 +182,8 @@ Partial Module HiddenNames
     Friend Const FILE_940_PDF As String = "FILE_940_PDF"
     Friend Const FILE_PNIN As String = "FILE_PNIN"
     Friend Const FULL_PATH As String = "FULL_PATH"
-    Friend Const g_strACHFileName As String = "g_strACHFileName"
+    ' Put after the desktop folder's path, so it starts with the separator.
+    Friend Const g_strACHFileName As String = "\g_strACHFileName"
     Friend Const g_strAppendFilename As String = "g_strAppendFilename"
     Friend Const gstrFDR_DATA_GATHERER_SAMPLES_FOLDER As String = "gstrFDR_DATA_GATHERER_SAMPLES_FOLDER"
     Friend Const g_TemplateRep As String = "g_TemplateRep"

@@ -10,7 +10,7 @@ Imports System.Data
 Partial Class PR_DirectDepositACHFile
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
 
@@ -40,7 +40,8 @@ Partial Class PR_DirectDepositACHFile
             MyDatabaseContext.ObjectTrackingEnabled = False
 
             ' Select is the string "True", not a Boolean. Names read "LName, FName MInitial".
-            Dim Employees = From p In MyDatabaseContext.Main_CheckRegister Where p.IdEmployee <> Nothing AndAlso p.CheckDate = CDate(c1DateEdit1.Text) AndAlso p.PrDirectDeposit = False Order By p.CheckDate Descending Select New With {.IdEmployee = p.IdEmployee, .Select = "True", .CheckNumber = p.CheckNumber, .EmpID = p.PR_EmployeeInfo.EmpID, .EmployeeName = String.Concat({p.PR_EmployeeInfo.LName, ", ", p.PR_EmployeeInfo.FName, " ", p.PR_EmployeeInfo.MInitial}), .CheckTotalAmount = p.CheckTotalAmount}
+            ' (IsNot Nothing: a comparison with Nothing is sent as "<> NULL", true for no row.)
+            Dim Employees = From p In MyDatabaseContext.Main_CheckRegister Where p.IdEmployee IsNot Nothing AndAlso p.CheckDate = CDate(c1DateEdit1.Text) AndAlso p.PrDirectDeposit = False Order By p.CheckDate Descending Select New With {.IdEmployee = p.IdEmployee, .Select = "True", .CheckNumber = p.CheckNumber, .EmpID = p.PR_EmployeeInfo.EmpID, .EmployeeName = String.Concat({p.PR_EmployeeInfo.LName, ", ", p.PR_EmployeeInfo.FName, " ", p.PR_EmployeeInfo.MInitial}), .CheckTotalAmount = p.CheckTotalAmount}
 
             ' The query runs when the grid binds to it, so database errors surface here.
             C1FlexGrid1.DataSource = Employees

@@ -96,7 +96,8 @@ Partial Class PR_DirectDepositACHFile
 
     ''' <summary>
     ''' Builds the whole transfer file into ACHFileText: a file header, an employee batch, a tax
-    ''' deposit batch, the file control record and all-9 filler lines. Either batch is left out when
+    ''' deposit batch, the file control record and all-9 filler lines, one record a line (the
+    ''' block count counts each record as a line). Either batch is left out when
     ''' its grid has no checked row. Errors are shown in a message and not rethrown.
     ''' </summary>
     Private Sub CreateACHFile()
@@ -197,7 +198,7 @@ Partial Class PR_DirectDepositACHFile
                     wsPrenoteText = "6"
                     wsPrenoteText = wsPrenoteText & IIf(blnField3, "27", "22")
 
-                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Mid(x2, 1, 16).PadRight(16) + "-" + Space(13) + strCriteria.PadLeft(9) + "EAH" + Format(CDate(c1DateEdit1.Value), "MMddyy") + Format(CDate(c1DateEdit1.Value), "MMddyy") + Space(3) + "1" + x6 + EmployeeCount.ToString.PadLeft(7)
+                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Mid(x2, 1, 16).PadRight(16) + "-" + Space(13) + strCriteria.PadLeft(9) + "EAH" + Format(CDate(c1DateEdit1.Value), "MMddyy") + Format(CDate(c1DateEdit1.Value), "MMddyy") + Space(3) + "1" + x6 + EmployeeCount.ToString.PadLeft(7) + vbCrLf
                     BlockCount = BlockCount + 1
 
                     EmployeeACHInformation(EntryLineCount, netPayAmount, TotalDebit, BlockCount, x6)
@@ -236,7 +237,7 @@ Partial Class PR_DirectDepositACHFile
                     wsPrenoteText = wsPrenoteText + Format(TotalDebit, "0000000000")
                     wsPrenoteText = wsPrenoteText + "             "
                     wsPrenoteText = wsPrenoteText & IIf(blnField7, altID.PadRight(9), x3.PadRight(9))
-                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Space(25) + x6 + "1"
+                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Space(25) + x6 + "1" + vbCrLf
                     BlockCount = BlockCount + 1
 
                 End If
@@ -253,7 +254,7 @@ Partial Class PR_DirectDepositACHFile
 
                     wsPrenoteText = "6"
                     wsPrenoteText = wsPrenoteText & IIf(blnField3, "27", "22")
-                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Mid(x2, 1, 16).PadRight(16) + "-" + Space(13) + strCriteria.PadLeft(9) + "EAH" + Format(CDate(c1DateEdit1.Value), "MMddyy") + Format(CDate(c1DateEdit1.Value), "MMddyy") + Space(3) + "1" + x6 + EmployeeCount.ToString.PadLeft(7)
+                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Mid(x2, 1, 16).PadRight(16) + "-" + Space(13) + strCriteria.PadLeft(9) + "EAH" + Format(CDate(c1DateEdit1.Value), "MMddyy") + Format(CDate(c1DateEdit1.Value), "MMddyy") + Space(3) + "1" + x6 + EmployeeCount.ToString.PadLeft(7) + vbCrLf
                     BlockCount = BlockCount + 1
 
                     ' Starts at 1, and the counts below depend on that start.
@@ -290,7 +291,7 @@ Partial Class PR_DirectDepositACHFile
                     NonImportedDeductions = NonImportedDeductions + TotalDebit
                     wsPrenoteText = wsPrenoteText + "             "
                     wsPrenoteText = wsPrenoteText & IIf(blnField7, altID.PadRight(9), x3.PadRight(9))
-                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Space(25) + x6 + "1"
+                    ACHFileText.Text = ACHFileText.Text + wsPrenoteText + Space(25) + x6 + "1" + vbCrLf
                     BlockCount = BlockCount + 1
                 End If
 

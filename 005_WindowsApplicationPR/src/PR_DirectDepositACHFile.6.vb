@@ -28,7 +28,7 @@ Partial Class PR_DirectDepositACHFile
         End If
     End Sub
 
-    Private Sub PR_DirectDepositACHFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PR_DirectDepositACHFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
         GetListStateDeposit(ComboBox1)
         c1DateEdit1.Value = GetLatsPayrollDate()

@@ -102,7 +102,9 @@ Partial Class PR_DirectDepositACHFile
         '
         Me.C1FlexGrid2.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
         Me.C1FlexGrid2.BackColor = System.Drawing.Color.White
-        Me.C1FlexGrid2.ColumnInfo = resources.GetString("")
+        ' The tax deposits of the dates: column 1 ticks a deposit into the file, 10 holds its
+        ' kind (description id), 11 and 12 the two parts of a combined New York deposit.
+        Me.C1FlexGrid2.ColumnInfo = "13,1,0,0,0,95,Columns:0{Width:20;}" & vbTab & "1{Caption:""Select"";DataType:System.Boolean;Width:50;}" & vbTab & "2{Caption:""Check Date"";DataType:System.DateTime;Format:""d"";}" & vbTab & "3{Caption:""Check No."";}" & vbTab & "4{Caption:""Payee"";Width:150;}" & vbTab & "5{Caption:""Description"";Width:150;}" & vbTab & "6{Caption:""Year"";}" & vbTab & "7{Caption:""Quarter"";}" & vbTab & "8{Caption:""State"";}" & vbTab & "9{Caption:""Amount"";Format:""N2"";TextAlign:RightCenter;}" & vbTab & "10{Visible:False;}" & vbTab & "11{Visible:False;}" & vbTab & "12{Visible:False;}"
         Me.C1FlexGrid2.ExtendLastCol = True
         Me.C1FlexGrid2.Font = New System.Drawing.Font("", 9.0!)
         Me.C1FlexGrid2.Location = New System.Drawing.Point(-1, 236)
@@ -248,7 +250,9 @@ Partial Class PR_DirectDepositACHFile
         Me.C1FlexGrid4.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
         Me.C1FlexGrid4.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.None
         Me.C1FlexGrid4.BackColor = System.Drawing.Color.White
-        Me.C1FlexGrid4.ColumnInfo = resources.GetString("")
+        ' The entries written to the file, for the report: employee, bank routing and account
+        ' numbers, transaction code, amount.
+        Me.C1FlexGrid4.ColumnInfo = "5,0,0,0,0,95,Columns:0{Caption:""Employee"";Width:180;}" & vbTab & "1{Caption:""Routing"";}" & vbTab & "2{Caption:""Account"";}" & vbTab & "3{Caption:""Code"";}" & vbTab & "4{Caption:""Amount"";TextAlign:RightCenter;}"
         Me.C1FlexGrid4.ExtendLastCol = True
         Me.C1FlexGrid4.Font = New System.Drawing.Font("", 8.25!)
         Me.C1FlexGrid4.Location = New System.Drawing.Point(543, 450)

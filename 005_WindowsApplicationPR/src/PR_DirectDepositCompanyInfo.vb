@@ -17,7 +17,7 @@ Friend Class PR_DirectDepositCompanyInfo
     Private m_blnFlagFederalAndStateUpdate As Boolean = False
 
 
-    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
 
         Me.Close()
 

@@ -76,6 +76,45 @@ Public Class Company
         End Try
     End Function
 
+    ''' <summary>The texts a report document holds, its table cells included (" | " between cells), one a line.</summary>
+    Public Shared Function DocumentText(ByVal doc As C1.C1Preview.C1PrintDocument) As String
+        Dim lines As New List(Of String)
+        Dim walk As Action(Of IEnumerable(Of C1.C1Preview.RenderObject)) = Nothing
+        walk = Sub(items)
+                   For Each o In items
+                       If TypeOf o Is C1.C1Preview.RenderText Then lines.Add(DirectCast(o, C1.C1Preview.RenderText).Text)
+                       If TypeOf o Is C1.C1Preview.RenderParagraph Then lines.Add(DirectCast(o, C1.C1Preview.RenderParagraph).Text)
+                       If TypeOf o Is C1.C1Preview.RenderArea Then walk(DirectCast(o, C1.C1Preview.RenderArea).Children)
+                       Dim table = TryCast(o, C1.C1Preview.RenderTable)
+                       If table IsNot Nothing Then
+                           For r = 0 To table.Rows.Count - 1
+                               lines.Add(String.Join(" | ", Enumerable.Range(0, table.Cols.Count).Select(Function(c) table.Cells(r, c).Text)))
+                           Next
+                       End If
+                   Next
+               End Sub
+        walk(doc.Body.Children)
+        Return String.Join(vbLf, lines)
+    End Function
+
+    ''' <summary>
+    ''' Runs a job that ends in the payroll report viewer and returns the text of the report it
+    ''' shows (the viewer is closed); answer handles the job's other windows.
+    ''' </summary>
+    Public Shared Function ReportText(ByVal answer As Action(Of Form), ByVal job As Action) As String
+        Dim text As String = Nothing
+        Answering(Sub(f)
+                      If TypeOf f Is PR_ReportC1PrintDocument Then
+                          If text Is Nothing Then text = DocumentText(DirectCast(f, PR_ReportC1PrintDocument).C1PrintDocument1)
+                          f.Close()
+                      Else
+                          answer(f)
+                      End If
+                  End Sub, job)
+        Assert.NotNull(text)
+        Return text
+    End Function
+
     Public Function Checks() As List(Of Main_CheckRegister)
         Using db = Context()
             Return db.Main_CheckRegister.ToList
