@@ -567,7 +567,6 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (!(grdAccounts.Rows.Count > coas.Count))
                     grdAccounts.Rows.Add();
 
-                grdAccounts[rowPos, "FLAG"] = (coa.accountActive == true ? 1 : 0);
                 grdAccounts[rowPos, "ACCOUNTNUMBER"] = coa.accountNumber;
                 grdAccounts[rowPos, "ACCOUNTNAME"] = coa.accountName;
                 grdAccounts[rowPos, "IDCOA"] = coa.id;
@@ -577,6 +576,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 Amount = GetBudgetAmount(coa.id, int.Parse(cmbYear.Text), GetIdDept());
 
                 grdAccounts[rowPos, "IDBUDGET"] = idBudget;
+                // FLAG marks the rows whose budget is already in the database (see getDataFromGrid).
+                grdAccounts[rowPos, "FLAG"] = (idBudget != 0 ? 1 : 0);
                 grdAccounts[rowPos, "YEARLYAMOUNT"] = Amount;
 
                 rowPos++;
