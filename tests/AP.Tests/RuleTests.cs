@@ -113,5 +113,21 @@ namespace AP.Tests
                 }
             }
         }
+
+        [Fact]
+        public void ProjectionReport_CountsAnInvoiceDueOnTheFirstIntervalsLastDayOnce()
+        {
+            using (var co = Company.WithChart())
+            {
+                co.Ribbon("rbProjectionReport");
+                var w = Company.Window<frmProjectionReportOptions>();
+                co.Invoice("INV-1", 7530, 75.25m, int.Parse(Company.Field<Control>(w, "txtProjectionInterval1").Text));
+
+                string text = co.Report(() => Company.Press(w, "btnOk"));
+
+                Assert.Single(System.Text.RegularExpressions.Regex.Matches(text, "INV-1"));
+                Assert.Matches(@"Grand Total: +75\.25 +0\.00", text);
+            }
+        }
     }
 }

@@ -412,7 +412,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			chkBoxSortByCustomerName.Value = null;
 			chkBoxSortByCustomerName.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
 			// lblProjectionReportOptions
-			lblProjectionReportOptions.AutoSize = true;
+			lblProjectionReportOptions.AutoSize = false;
 			lblProjectionReportOptions.BackColor = Color.Transparent;
 			lblProjectionReportOptions.Font = new Font(FontFamily.GenericSansSerif, 9f, FontStyle.Regular, GraphicsUnit.Point, 0);
 			lblProjectionReportOptions.Location = new Point(43, 31);
@@ -421,7 +421,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			lblProjectionReportOptions.TabIndex = 128;
 			lblProjectionReportOptions.Text = "";
 			// lblAsOfDate
-			lblAsOfDate.AutoSize = true;
+			lblAsOfDate.AutoSize = false;
 			lblAsOfDate.BackColor = Color.Transparent;
 			lblAsOfDate.Font = new Font(FontFamily.GenericSansSerif, 9f, FontStyle.Regular, GraphicsUnit.Point, 0);
 			lblAsOfDate.Location = new Point(62, 62);
@@ -430,7 +430,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			lblAsOfDate.TabIndex = 127;
 			lblAsOfDate.Text = "";
 			// lblIntervalForProjection
-			lblIntervalForProjection.AutoSize = true;
+			lblIntervalForProjection.AutoSize = false;
 			lblIntervalForProjection.BackColor = Color.Transparent;
 			lblIntervalForProjection.Font = new Font(FontFamily.GenericSansSerif, 9f, FontStyle.Regular, GraphicsUnit.Point, 0);
 			lblIntervalForProjection.Location = new Point(62, 90);

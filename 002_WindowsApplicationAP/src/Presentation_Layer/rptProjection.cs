@@ -491,14 +491,15 @@ namespace WindowsApplication_AP.Presentation_Layer
         }
 
         /// <summary>
-        /// Same as firstInterval, but the amount goes to amountInterval2.
+        /// Same as firstInterval, but the range starts after startDate (the first range's end, counted
+        /// there) and the amount goes to amountInterval2.
         /// </summary>
         List<AgingRpt> secondInterval(List<AgingRpt> groupedVendors, DateTime startDate, DateTime endDate)
         {
             List<AgingRpt> entries = new List<AgingRpt>();
             AgingRpt entry = null;
 
-            var interval = groupedVendors.FindAll(i => i.dueDate >= startDate && i.dueDate <= endDate);
+            var interval = groupedVendors.FindAll(i => i.dueDate > startDate && i.dueDate <= endDate);
 
             foreach (var x in interval)
             {
@@ -522,14 +523,14 @@ namespace WindowsApplication_AP.Presentation_Layer
         }
 
         /// <summary>
-        /// Same as firstInterval, but the amount goes to amountInterval3.
+        /// Same as secondInterval, but the amount goes to amountInterval3.
         /// </summary>
         List<AgingRpt> thirdInterval(List<AgingRpt> groupedVendors, DateTime startDate, DateTime endDate)
         {
             List<AgingRpt> entries = new List<AgingRpt>();
             AgingRpt entry = null;
 
-            var interval = groupedVendors.FindAll(i => i.dueDate >= startDate && i.dueDate <= endDate);
+            var interval = groupedVendors.FindAll(i => i.dueDate > startDate && i.dueDate <= endDate);
 
             foreach (var x in interval)
             {
@@ -553,7 +554,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         }
 
         /// <summary>
-        /// Open-ended range: every due date on or after startDate, with the amount placed in
+        /// Open-ended range: every due date after startDate, with the amount placed in
         /// amountIntervalOver.
         /// </summary>
         List<AgingRpt> futureInterval(List<AgingRpt> groupedVendors, DateTime startDate)
@@ -561,7 +562,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             List<AgingRpt> entries = new List<AgingRpt>();
             AgingRpt entry = null;
 
-            var interval = groupedVendors.FindAll(i => i.dueDate >= startDate);
+            var interval = groupedVendors.FindAll(i => i.dueDate > startDate);
 
             foreach (var x in interval)
             {
