@@ -57,7 +57,7 @@ Partial Friend Class RI_TX17_24
         End Select
 
 
-        TextBox6.Text = Format(DueDate, "c")
+        TextBox6.Text = Format(DueDate, "MM/dd/yyyy")
 
         '1 - Company Information
         Dim dataCompanyInfo As New Hashtable
@@ -168,6 +168,7 @@ Partial Friend Class RI_TX17_24
         ' is fixed, so each print writes over the last.
         strTempFileName = g_strDatabasePath & g_strMyCompanyID & "\Temp Report Storage\"
         strFileName = strTempFileName & "RI TX 17.pdf"
+        If Not IO.Directory.Exists(strTempFileName) Then IO.Directory.CreateDirectory(strTempFileName)
 
         Dim xPosFirstColumn As Integer = 0
         Dim yPosFirstLine As Integer = 0

@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("California,Missouri")
+    Private ReadOnly co As New TaxFormCompany("California,Missouri,Rhode Island")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -85,5 +85,36 @@ Public Class TaxFormStateTests
         ' total wages 6,000 + 2,500; taxable: Rivera 4,500 left of the 10,500 base, Chen 2,500;
         ' the excess; the contribution at 2.376%.
         Assert.Equal({"2", "1", "2", "8,500.00", "7,000.00", "1,500.00", "166.32"}, shown)
+    End Sub
+
+    ''' <summary>
+    ''' Rhode Island's TX-17 of 2024: the employees paid in each month, the quarter's wages, the
+    ''' contributions at the state's rates on the wages up to its base, the due date at the end of the
+    ''' following month; printed to PDF.
+    ''' </summary>
+    <Fact>
+    Public Sub RhodeIslandTX17_TotalsTheQuartersContributionsAndShowsTheDueDate_AndPrintsThem()
+        co.AddStateRates("Rhode Island", 2024, (1S, 1.5F), (2S, 0.21F), (3S, 29200.0F))
+        Dim rivera = co.AddEmployee("1", "Rivera", "RI")
+        For m = 4 To 6
+            co.AddCheck(rivera, New Date(2024, m, 15), 3000D, "RI")
+        Next
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("Rhode Island")
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of RI_TX17_24)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox6", "TextBox7", "TextBox8", "TextBox9", "TextBox10", "TextBox14", "TextBox15", "TextBox17")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(2)))
+
+        Assert.Equal({"07/31/2024", "1", "1", "1", "9,000.00", "135.00", "18.90", "153.90"}, shown)
+        Assert.Contains("07/31/2024", text)
+        Assert.Contains("9,000.00", text)
+        Assert.Contains("153.90", text)
     End Sub
 End Class
