@@ -54,10 +54,10 @@ Friend Class VA_15
         C1PictureBox1.Focus()
         C1PdfDocument1.Clear()
 
-        ' The parts are joined without separators, so g_strDatabasePath must end with one. Saving
-        ' fails if the folder does not exist.
+        ' The parts are joined without separators, so g_strDatabasePath must end with one.
         Dim strPrintingReportPath As String = g_strDatabasePath & g_strMyCompanyID & "\PrintingReport\"
         Dim strReportPath As String = strPrintingReportPath & "VA_15.pdf"
+        If Not Directory.Exists(strPrintingReportPath) Then Directory.CreateDirectory(strPrintingReportPath)
         Dim hposition As Integer = 0  'Rectangle.X
         Dim vposition As Integer = 0 'Rectangle.Y
         ' These factors map form pixel positions onto PDF page points. TextBox4 at (271, 891)

@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("California,Missouri,Rhode Island")
+    Private ReadOnly co As New TaxFormCompany("California,Missouri,Rhode Island,Virginia")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -116,5 +116,28 @@ Public Class TaxFormStateTests
         Assert.Contains("07/31/2024", text)
         Assert.Contains("9,000.00", text)
         Assert.Contains("153.90", text)
+    End Sub
+
+    ''' <summary>Virginia's VA-15: the company and year it shows and the amounts typed into it are printed to PDF.</summary>
+    <Fact>
+    Public Sub VirginiaVA15_PrintsTheCompanyAndTheAmountsTyped()
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("Virginia")
+
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of VA_15)(f)
+                                                  f.BeginInvoke(Sub()
+                                                                    For Each box In {("TextBox12", "1250"), ("TextBox13", "75.5"), ("TextBox14", "1325.5")}
+                                                                        f.Controls.Find(box.Item1, True).Single.Text = box.Item2
+                                                                    Next
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(6)))
+
+        Assert.Contains("Sample Payroll Co", text)
+        Assert.Contains("2024", text)
+        Assert.Contains("1,250.00", text)
+        Assert.Contains("1,325.50", text)
     End Sub
 End Class
