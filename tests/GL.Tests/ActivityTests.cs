@@ -91,5 +91,47 @@ namespace GL.Tests
                 db.SubmitChanges();
             }
         }
+
+        [Fact]
+        public void FixedAssets_AddedAssetPostsItsMonthlyDepreciationToTheLedger()
+        {
+            frmAddNewGLFixedAsset asset = null;
+            GLCompany.Answering(() => asset = new frmAddNewGLFixedAsset(0));
+            GLCompany.Field<C1TextBox>(asset, "txtAssetId").Text = "101";
+            GLCompany.Field<C1TextBox>(asset, "txtNameOfFixedAsset").Text = "Delivery truck";
+            GLCompany.Field<C1DateEdit>(asset, "dateOfPurchased").Value = new DateTime(2026, 1, 1);
+            GLCompany.Field<C1TextBox>(asset, "txtBookValue").Text = "12000";
+            GLCompany.Field<C1TextBox>(asset, "txtNumberOfMonthsDepreciate").Text = "60";
+            GLCompany.Field<C1Combo>(asset, "cmbDepreciationContraAccount").Text = "1010";
+            GLCompany.Field<C1Combo>(asset, "cmbDepreciationExpenseAccount").Text = "7510";
+            GLCompany.Field<C1TextBox>(asset, "txtResidualValue").Text = "2000";
+            GLCompany.Call(asset, "btnCalculate_Click", null, EventArgs.Empty);
+            Assert.Equal("166.67", GLCompany.Field<C1TextBox>(asset, "txtMonthlyDepreciation").Text);
+            GLCompany.Field<C1DateEdit>(asset, "dateLastPosted").Value = new DateTime(2026, 6, 30);
+            GLCompany.Answering(() => GLCompany.Call(asset, "btnOk_Click", null, EventArgs.Empty));
+
+            frmPostFixedAssetDepreciationToGL post = null;
+            GLCompany.Answering(() => post = new frmPostFixedAssetDepreciationToGL());
+            GLCompany.Field<C1DateEdit>(post, "dateToPost").Value = new DateTime(2026, 7, 31);
+            GLCompany.Field<C1Combo>(post, "cmbNumOfDays").Text = "30";
+            GLCompany.Answering(() => GLCompany.Call(post, "cmbNumOfDays_SelectionChangeCommitted", null, EventArgs.Empty));
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(post, "grdPost");
+            Assert.Equal("Delivery truck", grid[Row(grid, "AssetName", "Delivery truck"), "AssetName"]);
+            GLCompany.Call(post, "btnSelectAll_Click", null, EventArgs.Empty);
+            GLCompany.Answering(() => GLCompany.Call(post, "btnPost_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "Delivery truck");
+                Assert.Equal(new DateTime(2026, 7, 31), ledger.EntryDate);
+                var lines = db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id).ToList();
+                Assert.Equal(166.67m, lines.Single(d => d.Credit == false && d.IdAccount == company.AccountId(7510)).Amount);
+                Assert.Equal(166.67m, lines.Single(d => d.Credit == true && d.IdAccount == company.AccountId(1010)).Amount);
+                Assert.Equal(166.67m, db.GL_Assets.Single(a => a.AssetID == "101").AccumDepreciation);
+                db.GL_LedgerDetails.DeleteAllOnSubmit(lines);
+                db.GL_Ledger.DeleteOnSubmit(ledger);
+                db.SubmitChanges();
+            }
+        }
     }
 }
