@@ -133,5 +133,45 @@ namespace GL.Tests
                 db.SubmitChanges();
             }
         }
+
+        [Fact]
+        public void RecurringEntries_PostsTheCheckedEntryToTheLedger()
+        {
+            // The entry is stored as its add screen would store it (that screen's texts are hidden).
+            long id;
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_RecurringEntries entry = new GL_RecurringEntries { EntryDate = new DateTime(2026, 7, 1), CheckNumber = "", TotalAmount = 400m, VendorItemDesc = "July rent", AdditionalEntryDesc = "" };
+                db.GL_RecurringEntries.InsertOnSubmit(entry);
+                db.SubmitChanges();
+                id = entry.Id;
+                db.GL_RecurringEntriesDetails.InsertOnSubmit(new GL_RecurringEntriesDetails { IdRecurringEntries = id, IdAccount = company.AccountId(7510), Amount = 400m, Credit = false, IdDepartment = 0 });
+                db.GL_RecurringEntriesDetails.InsertOnSubmit(new GL_RecurringEntriesDetails { IdRecurringEntries = id, IdAccount = company.AccountId(1010), Amount = 400m, Credit = true, IdDepartment = 0 });
+                db.SubmitChanges();
+            }
+            frmPostRecurringEntriesToGL post = null;
+            GLCompany.Answering(() => post = new frmPostRecurringEntriesToGL());
+            GLCompany.Field<C1DateEdit>(post, "dateToPost").Value = new DateTime(2026, 7, 31);
+            GLCompany.Field<C1Combo>(post, "cmbNumOfDays").Text = "0";
+            GLCompany.Answering(() => GLCompany.Call(post, "cmbNumOfDays_SelectionChangeCommitted", null, EventArgs.Empty));
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(post, "grdPost");
+            Row(grid, "vendorItemDesc", "July rent");
+            GLCompany.Call(post, "btnSelectAll_Click", null, EventArgs.Empty);
+            GLCompany.Answering(() => GLCompany.Call(post, "btnPost_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "July rent");
+                var lines = db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id).ToList();
+                Assert.Equal(400m, lines.Single(d => d.Credit == false && d.IdAccount == company.AccountId(7510)).Amount);
+                Assert.Equal(400m, lines.Single(d => d.Credit == true && d.IdAccount == company.AccountId(1010)).Amount);
+                Assert.Equal(ledger.Id, db.GL_RecurringEntries.Single(r => r.Id == id).IdLedger);
+                db.GL_LedgerDetails.DeleteAllOnSubmit(lines);
+                db.GL_RecurringEntries.Single(r => r.Id == id).IdLedger = null;
+                db.SubmitChanges();
+                db.GL_Ledger.DeleteOnSubmit(db.GL_Ledger.Single(l => l.Id == ledger.Id));
+                db.SubmitChanges();
+            }
+        }
     }
 }
