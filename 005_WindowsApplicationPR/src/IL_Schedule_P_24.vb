@@ -101,7 +101,7 @@ Partial Class IL_Schedule_P_24
             Dim img As Image = Nothing
             Select Case g_Year
                 Case 2026
-                    img = System.Drawing.Image.FromFile(g_strPayrollImagePath & "年度文件\Form_Ref_IL\IL_Schedule_P_26.jpg")
+                    img = System.Drawing.Image.FromFile(g_strPayrollImagePath & IO.Path.Combine("年度文件", "Form_Ref_IL", "IL_Schedule_P_26.jpg"))
                 Case 2025
                     img = System.Drawing.Image.FromHbitmap(My.Resources.IL_Schedule_P_25.GetHbitmap)
                 Case 2024

@@ -148,6 +148,7 @@ Class NC_NCUI_101
         ' The Finally deletes this file. The saved PDF therefore exists only until
         ' StartAndWaitProcess returns.
         Dim fName As String = sPath & "TaxReports\BC101-Ct103B.pdf"
+        If Not IO.Directory.Exists(sPath & "TaxReports") Then IO.Directory.CreateDirectory(sPath & "TaxReports")
         Dim x As Integer = 0, y As Integer = 0
         ' Scales form pixel positions to PDF page points. Example: TextBox1 at (440, 107) prints
         ' at about (319, 76.5).

@@ -242,7 +242,7 @@ Friend Class PR_1096_26
         Dim imgTaxForm As Image = Nothing
         Select Case g_Year
             Case 2026
-                imgTaxForm = Image.FromFile(g_strPayrollImagePath & "TaxForms\fed-1096-26.jpg")
+                imgTaxForm = Image.FromFile(g_strPayrollImagePath & IO.Path.Combine("TaxForms", "fed-1096-26.jpg"))
         End Select
         Dim offsetx As Integer = 0, offsety As Integer = 0
         Dim rectCurF As RectangleF = Me.C1PdfDocument1.PageRectangle

@@ -60,7 +60,7 @@ Partial Friend Class PR_943_23
             C1PdfDocument1.NewPage() ' add new page
             ' Only year 2023 loads a background image. Any other year leaves objImage as Nothing.
             If Utility.g_Year = 2023 Then
-                objImage = Image.FromFile(Utility.g_strPayrollImagePath & "pay_form_G3_2223\PR_943_23.jpg")
+                objImage = Image.FromFile(Utility.g_strPayrollImagePath & IO.Path.Combine("pay_form_G3_2223", "PR_943_23.jpg"))
             End If
 
             C1PdfDocument1.DrawImage(objImage, C1PdfDocument1.PageRectangle)
@@ -220,7 +220,7 @@ Partial Friend Class PR_943_23
 
             C1PdfDocument1.NewPage() ' add new page
             If Utility.g_Year = 2023 Then
-                objImage = Image.FromFile(Utility.g_strPayrollImagePath & "pay_form_G3_2223\PR_943_23_PG2.jpg")
+                objImage = Image.FromFile(Utility.g_strPayrollImagePath & IO.Path.Combine("pay_form_G3_2223", "PR_943_23_PG2.jpg"))
             End If
 
             C1PdfDocument1.DrawImage(objImage, C1PdfDocument1.PageRectangle)
