@@ -81,6 +81,32 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub PostToGL_AfterAnotherProgramsEntries_HangsItsLinesOnItsOwnEntry()
+        co.AddInvoice(co.AddCustomer("C100", "Acme Corp"), "1001", Today, 80D)
+        Using db = co.Db()
+            Dim other As New GL_Ledger With {.EntryDate = Today, .TotalAmount = 5D}
+            other.GL_LedgerDetails.Add(New GL_LedgerDetails With {.Amount = 5D, .Credit = False, .idAccount = 1})
+            db.GL_Ledger.InsertOnSubmit(other)
+            For i = 1 To 10
+                db.AR_AccountsGL.InsertOnSubmit(New AR_AccountsGL With {.Id = i, .Debit = 2, .Credit = 4})
+            Next
+            db.SubmitChanges()
+        End Using
+        Utility.g_intDefaultIndexPostingMethod_Setup = 0
+        co.Driving(Sub() co.Press(co.Main.rbtnPostToGL),
+                   Company.On(Of AR_PostingToGL)(Sub(f)
+                                                     f.btnLoadEntries.PerformClick()
+                                                     f.btnPost.PerformClick()
+                                                 End Sub),
+                   Company.On(Of AR_ReportC1PrintDocument)(Sub(f) f.Close()),
+                   Company.On(Of AR_PostingToGL)(Sub(f) f.Close()))
+        Using db = co.Db()
+            Dim posted = db.GL_Ledger.Single(Function(l) l.TotalAmount = 80D)
+            Assert.Equal(2, db.GL_LedgerDetails.Count(Function(d) d.IdLedger = posted.Id))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PostToGL_BeforeAPostingMethodIsChosen_SendsTheUserToSetup()
         co.Driving(Sub() co.Press(co.Main.rbtnPostToGL),
                    Company.On(Of AR_SetupInformation)(Sub(f) f.Close()))
