@@ -173,5 +173,33 @@ namespace GL.Tests
                 db.SubmitChanges();
             }
         }
+
+        [Fact]
+        public void BlankChecks_PreviewOneCheckOnOnePage()
+        {
+            frmGLPrintBlankCheckOptions options = null;
+            GLCompany.Answering(() => options = new frmGLPrintBlankCheckOptions());
+            GLCompany.Field<C1Combo>(options, "cmbCheckingAccount").Text = "First Bank";
+            GLCompany.Field<C1DateEdit>(options, "dtCheckDate").Value = new DateTime(2026, 12, 14);
+            GLCompany.Field<C1TextBox>(options, "txtCheckNumber").Text = "1001";
+            GLCompany.Field<C1TextBox>(options, "txtNumberOfChecksToPrint").Text = "1";
+            int pages = -1;
+            using (var timer = new System.Windows.Forms.Timer { Interval = 150 })
+            {
+                // The preview window shows the check pages; they are counted before it is closed.
+                timer.Tick += (sender, e) =>
+                {
+                    foreach (var preview in System.Windows.Forms.Application.OpenForms.OfType<CoolPrintPreview.CoolPrintPreviewDialog>().ToList())
+                    {
+                        pages = preview.Controls.OfType<CoolPrintPreview.CoolPrintPreviewControl>().Single().PageCount;
+                        preview.Close();
+                    }
+                };
+                timer.Start();
+                GLCompany.Answering(() => GLCompany.Call(options, "btnCheckPreview_Click", null, EventArgs.Empty));
+            }
+
+            Assert.Equal(1, pages);
+        }
     }
 }
