@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("California,Missouri,Rhode Island,Virginia")
+    Private ReadOnly co As New TaxFormCompany("California,Missouri,North Carolina,Rhode Island,Virginia")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -139,5 +139,38 @@ Public Class TaxFormStateTests
         Assert.Contains("2024", text)
         Assert.Contains("1,250.00", text)
         Assert.Contains("1,325.50", text)
+    End Sub
+
+    ''' <summary>
+    ''' North Carolina's NCUI 101: the quarter's wages, the taxable part up to the state's base and
+    ''' the contribution at the state's rate, with the amounts typed into the boxes left for them;
+    ''' printed to PDF.
+    ''' </summary>
+    <Fact>
+    Public Sub NorthCarolinaNCUI101_TotalsTheQuartersContributions_AndPrintsThem()
+        co.AddStateRates("North Carolina", 2024, (1S, 1.0F), (2S, 31400.0F))
+        Dim rivera = co.AddEmployee("1", "Rivera", "NC")
+        For m = 4 To 6
+            co.AddCheck(rivera, New Date(2024, m, 15), 4000D, "NC")
+        Next
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("North Carolina")
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of NC_NCUI_101)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox10", "TextBox13", "TextBox15", "TextBox16")
+                                                  f.BeginInvoke(Sub()
+                                                                    For Each box In {"TextBox17", "TextBox18", "TextBox19", "TextBox26", "TextBox31"}
+                                                                        f.Controls.Find(box, True).Single.Text = "0"
+                                                                    Next
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(0)))
+
+        Assert.Equal({"1", "12,000.00", "12,000.00", "120.00"}, shown)
+        Assert.Contains("12,000.00", text)
+        Assert.Contains("120.00", text)
     End Sub
 End Class
