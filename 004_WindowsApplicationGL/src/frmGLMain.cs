@@ -241,6 +241,8 @@ namespace WindowsApplication_GL
             {
                 MoveBankRecOldFolders(sourceDir, destinationDir);
             }
+            // Print Bank Statements lists the statement folders kept in BankRecTEMP.
+            Directory.CreateDirectory(sourceDir + "BankRecTEMP");
         }
 
         /// <summary>

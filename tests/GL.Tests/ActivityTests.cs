@@ -3,6 +3,7 @@ using System.Linq;
 using C1.Win.C1FlexGrid;
 using C1.Win.C1Input;
 using C1.Win.C1List;
+using WindowsApplication_GL.Business_Layer;
 using WindowsApplication_GL.Presentation_Layer;
 
 namespace GL.Tests
@@ -200,6 +201,25 @@ namespace GL.Tests
             }
 
             Assert.Equal(1, pages);
+        }
+
+        [Fact]
+        public void PrintBankStatements_ListsTheStatementsKeptForAnAccount()
+        {
+            // The start gives the company its statement folder; a statement is kept in it as
+            // 20_<date processed>_<account number>.
+            string folder = company.Folder + "/Companies/01/BankRec/BankRecTEMP";
+            Assert.True(System.IO.Directory.Exists(folder));
+            System.IO.Directory.CreateDirectory(folder + "/20_2026-06-30_1010");
+
+            frmPrintBankRecStatements statements = null;
+            GLCompany.Answering(() => statements = new frmPrintBankRecStatements());
+
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(statements, "grdPrintBankRec");
+            int row = Row(grid, "accountNumber", "1010");
+            Assert.Equal("Cash - General", grid[row, "accountName"]);
+            grid.SetCellCheck(row, grid.Cols["checkBox"].Index, CheckEnum.Checked);
+            Assert.Equal("20_2026-06-30_1010", ((BankRecPrintingTable)GLCompany.Call(statements, "GetInfoFromGrdPrintBankRec")).directoryName);
         }
     }
 }

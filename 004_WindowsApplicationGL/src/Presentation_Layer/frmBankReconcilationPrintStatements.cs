@@ -24,8 +24,9 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void BankRecPrintStatmentsHandler(string bankRecDirName)
         {
             string balPath = VeltaTec.bankRecPath;
-            // bankRecPath must not end with a separator, since one is added here.
-            string directoryPath = balPath + "\\" + bankRecDirName;
+            // The statement folders are listed from BankRecTEMP under bankRecPath (which ends
+            // with a separator).
+            string directoryPath = balPath + "BankRecTEMP/" + bankRecDirName;
 
             // Every file in the folder is opened, not only PDFs, each with the shell's default
             // program for its type.
