@@ -221,5 +221,58 @@ namespace GL.Tests
             grid.SetCellCheck(row, grid.Cols["checkBox"].Index, CheckEnum.Checked);
             Assert.Equal("20_2026-06-30_1010", ((BankRecPrintingTable)GLCompany.Call(statements, "GetInfoFromGrdPrintBankRec")).directoryName);
         }
+
+        [Fact]
+        public void PurgeGLData_DeletesTheEntriesUpToTheYearTyped()
+        {
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Ledger old = new GL_Ledger { EntryDate = new DateTime(2024, 3, 1), VendorItemDesc = "Old rent", TotalAmount = 300m, CheckNumber = "", CreateDate = new DateTime(2024, 3, 1) };
+                db.GL_Ledger.InsertOnSubmit(old);
+                db.SubmitChanges();
+                db.GL_LedgerDetails.InsertOnSubmit(new GL_LedgerDetails { IdLedger = old.Id, IdAccount = company.AccountId(7510), Amount = 300m, Credit = false, Cleared = false, IdDepartment = 0 });
+                db.SubmitChanges();
+            }
+            frmPurgeGLData purge = null;
+            GLCompany.Answering(() => purge = new frmPurgeGLData());
+            GLCompany.Field<C1TextBox>(purge, "txtYear").Text = "2025";
+
+            GLCompany.Answering(() => GLCompany.Call(purge, "btnOk_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+            {
+                Assert.DoesNotContain(db.GL_Ledger, l => l.VendorItemDesc == "Old rent");
+                Assert.DoesNotContain(db.GL_LedgerDetails, d => d.Amount == 300m);
+                Assert.Contains(db.GL_Ledger, l => l.VendorItemDesc == "June rent");
+            }
+        }
+
+        [Fact]
+        public void DatabaseMaintenance_LogsAnEntryWhoseDebitsAndCreditsDoNotBalance()
+        {
+            long id;
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Ledger broken = new GL_Ledger { EntryDate = new DateTime(2026, 5, 2), VendorItemDesc = "Half entry", TotalAmount = 50m, CheckNumber = "", CreateDate = new DateTime(2026, 5, 2) };
+                db.GL_Ledger.InsertOnSubmit(broken);
+                db.SubmitChanges();
+                id = broken.Id;
+                db.GL_LedgerDetails.InsertOnSubmit(new GL_LedgerDetails { IdLedger = id, IdAccount = company.AccountId(7510), Amount = 50m, Credit = false, Cleared = false, IdDepartment = 0 });
+                db.SubmitChanges();
+            }
+            frmDatabaseMaintenance maintenance = new frmDatabaseMaintenance();
+
+            GLCompany.Answering(() => GLCompany.Call(maintenance, "DatabaseMaintenanceHandler"));
+
+            string log = System.IO.File.ReadAllText(company.Folder + "/Companies/01_AppLog.txt");
+            Assert.Contains("Half entry", log);
+            Assert.Contains("Out Of Balance : /Debit = 50", log);
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == id));
+                db.GL_Ledger.DeleteOnSubmit(db.GL_Ledger.Single(l => l.Id == id));
+                db.SubmitChanges();
+            }
+        }
     }
 }
