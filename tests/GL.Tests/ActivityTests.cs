@@ -274,5 +274,45 @@ namespace GL.Tests
                 db.SubmitChanges();
             }
         }
+
+        /// <summary>Runs a job, answering Yes to the questions it asks (other modal windows are closed).</summary>
+        private static void AnsweringYes(Action job)
+        {
+            using (var timer = new System.Windows.Forms.Timer { Interval = 150 })
+            {
+                timer.Tick += (sender, e) =>
+                {
+                    foreach (var form in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().Where(f => f.Modal).ToList())
+                    {
+                        var yes = form.Controls.OfType<System.Windows.Forms.Button>().FirstOrDefault(b => b.Text.Replace("&", "") == "Yes");
+                        if (yes != null) yes.PerformClick(); else form.Close();
+                    }
+                };
+                timer.Start();
+                job();
+            }
+        }
+
+        [Fact]
+        public void ResetFlags_ClearsTheClearedFlagsOfTheAccountsEntries()
+        {
+            using (MyDatabaseContext db = company.Db())
+            {
+                foreach (GL_LedgerDetails d in db.GL_LedgerDetails.Where(d => d.IdAccount == company.AccountId(1010)))
+                    d.Cleared = true;
+                db.SubmitChanges();
+            }
+            var options = new Options { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), startAccountNumber = 1010, endAccountNumber = 1010 };
+            frmBankReconciliationResetFlags reset = null;
+            GLCompany.Answering(() => reset = new frmBankReconciliationResetFlags(options));
+
+            GLCompany.Call(reset, "btnClearAll_Click", null, EventArgs.Empty);
+            GLCompany.Call(reset, "btnNext_Click", null, EventArgs.Empty);
+            GLCompany.Call(reset, "btnClearAll_Click", null, EventArgs.Empty);
+            AnsweringYes(() => GLCompany.Call(reset, "btnOk_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+                Assert.All(db.GL_LedgerDetails.Where(d => d.IdAccount == company.AccountId(1010) && d.GL_Ledger.EntryDate.Value.Month == 6).ToList(), d => Assert.False(d.Cleared));
+        }
     }
 }
