@@ -314,5 +314,28 @@ namespace GL.Tests
             using (MyDatabaseContext db = company.Db())
                 Assert.All(db.GL_LedgerDetails.Where(d => d.IdAccount == company.AccountId(1010) && d.GL_Ledger.EntryDate.Value.Month == 6).ToList(), d => Assert.False(d.Cleared));
         }
+
+        [Fact]
+        public void CustomizeReports_TheTitleSavedForAReportIsShownWhenItIsChosenAgain()
+        {
+            Func<frmCustomizeReport> choose = () =>
+            {
+                frmCustomizeReportsSelection selection = null;
+                GLCompany.Answering(() => selection = new frmCustomizeReportsSelection());
+                GLCompany.Field<C1Combo>(selection, "cmbReportSelection").SelectedIndex = 0; // GENERAL LEDGER
+                GLCompany.Answering(() => GLCompany.Call(selection, "btnOK_Click", null, EventArgs.Empty));
+                selection.Dispose();
+                return System.Windows.Forms.Application.OpenForms.OfType<frmCustomizeReport>().Last();
+            };
+            frmCustomizeReport customize = choose();
+            GLCompany.Field<C1TextBox>(customize, "txtTitle").Text = "Ledger for the bank";
+            GLCompany.Answering(() => GLCompany.Call(customize, "btnSave_Click", null, EventArgs.Empty));
+            customize.Dispose();
+
+            customize = choose();
+
+            Assert.Equal("LEDGER FOR THE BANK", GLCompany.Field<C1TextBox>(customize, "txtTitle").Text);
+            customize.Dispose();
+        }
     }
 }

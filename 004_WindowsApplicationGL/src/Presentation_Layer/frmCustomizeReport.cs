@@ -144,8 +144,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             // because both read glSetUp.
             glSetUp = glc.populateGLSetup();
 
-            // The path folder is set by default already, so we just need to add the file name ("customReports.xml") to it
-            glCustomReportsXmlFile = VeltaTec.bankRecPath + "\\customReports.xml";
+            // The same file the report selection and the report options read (GLCustomReportInfo.xml).
+            glCustomReportsXmlFile = VeltaTec.bankRecPath + Constants.GL_CUSTOM_REPORTS_XML_FILENAME;
         }
 
         // This save the custom report information of the form to the xml file linked to it
