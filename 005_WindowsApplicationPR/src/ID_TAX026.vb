@@ -69,12 +69,14 @@ Friend Class ID_TAX026
     ' PROCEDURE: 設定員工成效資料 "
     '------------------------------------------------------------------------------------------
     Private Sub AddEmployeeSUIInfo(ByVal datQuarterFirstDay As Date, ByVal datQuarterLastDay As Date)
-        Dim strState As String = g_strState
+        Dim strState As String = GetStateCode(g_strState)
 
         'reset c1flexgrid
         C1FlexGrid1.Clear(ClearFlags.UserData)
         ' Rows.Fixed is 0, so added data rows start at index 0, and PrintReport loops from 0.
         C1FlexGrid1.Rows.Count = 0
+        ' Columns 1 to 3 hold the name, the employee and the total (the layout has only two).
+        If C1FlexGrid1.Cols.Count < 4 Then C1FlexGrid1.Cols.Count = 4
 
         '-------
         Dim MyDatabaseContext As MyDatabaseContext
@@ -90,7 +92,7 @@ Friend Class ID_TAX026
         Try
             Dim CurEmpID As Long
             '
-            Dim ComSuiPercent As Single = GetStateSetupInfo(g_Year, strState, 2)
+            Dim ComSuiPercent As Single = GetStateSetupInfo(g_Year, g_strState, 2)
             '
             Dim query_EmployeeInfo = (From row In MyDatabaseContext.PR_EmployeeInfo
                                       Where (row.SUI AndAlso row.EmpType <> 3)
@@ -380,7 +382,7 @@ Friend Class ID_TAX026
                 'Employee ID, Last Name, SSN
                 rc.Y = intTop + (TextBox11.Location.Y * dblScaleH) + (subIndex * PageCount)
                 rc.X = intLeft + (TextBox11.Location.X * dblScale)
-                C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 1).ToString().Replace("""", ""), fnt12, Brushes.Black, rc, sf)
+                C1PdfDocument1.DrawString((C1FlexGrid1.Item(i, 1) & "").Replace("""", ""), fnt12, Brushes.Black, rc, sf)
                 ' rc.Y is kept from the name so both sit on the same line.
                 rc.X = intLeft + (TextBox12.Location.X * dblScale)
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 2).ToString(), fnt12, Brushes.Black, rc, sf)

@@ -10,7 +10,7 @@ Partial Friend Class IN_UC_5A
     ''' </summary>
     Private Sub AddEmployeeSUIInfo(ByVal datQuarterFirstDay As Date, ByVal datQuarterLastDay As Date)
         Dim i, j As Object
-        Dim sCurState As String = g_strState
+        Dim sCurState As String = GetStateCode(g_strState)
         Dim dblSUI, dblTaxableWages As Single
 
         Dim sngCheckAmountTotal As Single
@@ -29,7 +29,7 @@ Partial Friend Class IN_UC_5A
 
         Try
             Dim lngTotal As Long
-            Dim sngStateSetup As Single = CSng(GetStateSetupInfo(g_Year, sCurState, 2))
+            Dim sngStateSetup As Single = CSng(GetStateSetupInfo(g_Year, g_strState, 2))
             Dim strFName, strLName, strMInitial, strSSN As String
             Dim objEncrypt As MainSecurityManager
             ' EE - Main Employee Information

@@ -8,7 +8,7 @@ Module Module_MN
     ''' is above zero. Row 0 is kept as the header.
     ''' </summary>
     Friend Sub Retrieve_MN_QuarterlyWageInfomation(ByRef fg As C1FlexGrid, datQuarterFirstDay As Date, datQuarterLastDay As Date)
-        Dim strState As String = g_strState
+        Dim strState As String = GetStateCode(g_strState)
         Dim dbMN As MyDatabaseContext
         Dim strYear As String
         Dim strQuarter As String

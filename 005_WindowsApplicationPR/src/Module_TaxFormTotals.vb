@@ -99,4 +99,13 @@ Partial Module Module_Calculation
         Return decTotal
     End Function
 
+    ''' <summary>
+    ''' The postal code of a state given by its name (g_strState, "Nevada" gives "NV"), the form the
+    ''' employees' and pay lines' state and SUI codes take; a code or another value comes back as it is.
+    ''' </summary>
+    Friend Function GetStateCode(ByVal strState As String) As String
+        Dim strCode As String = Nothing
+        Return If(strState IsNot Nothing AndAlso m_StateCodes.TryGetValue(strState, strCode), strCode, strState)
+    End Function
+
 End Module

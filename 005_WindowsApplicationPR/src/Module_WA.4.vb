@@ -17,7 +17,7 @@ Partial Module Module_WA
     ''' </summary>
     Friend Sub Retrieve5208B_Infomation(ByRef fg As C1.Win.C1FlexGrid.C1FlexGrid,
                                         ByVal datFirstDay As Date, ByVal datLastDay As Date, ByRef dblTotalAmount As Decimal)
-        Dim strState As String = g_strState
+        Dim strState As String = GetStateCode(g_strState)
 
         '-- Clear flexGrid5208
         fg.Clear(ClearFlags.UserData)

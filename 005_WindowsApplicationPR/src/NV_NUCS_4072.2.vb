@@ -6,7 +6,7 @@ Partial Class NV_NUCS_4072
     ''' columns, then the column totals and the page count.
     ''' </summary>
     Private Sub AddEmployeeSUIInfo(ByVal datQuarterFirstDay As DateTime, ByVal datQuarterLastDay As Date)
-        Dim strState As String = g_strState
+        Dim strState As String = GetStateCode(g_strState)
 
         ' Clearing the data and setting the row count to zero keeps rows from an earlier quarter
         ' out of the list.

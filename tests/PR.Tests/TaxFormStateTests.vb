@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("California,Missouri,North Carolina,Rhode Island,Virginia")
+    Private ReadOnly co As New TaxFormCompany("California,Idaho,Missouri,North Carolina,Rhode Island,Virginia")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -172,5 +172,36 @@ Public Class TaxFormStateTests
         Assert.Equal({"1", "12,000.00", "12,000.00", "120.00"}, shown)
         Assert.Contains("12,000.00", text)
         Assert.Contains("120.00", text)
+    End Sub
+
+    ''' <summary>
+    ''' Idaho's TAX026 lists the employees whose unemployment state is Idaho (their SUI code ID) with
+    ''' the quarter's wages, and prints them; an employee of another state is not on it.
+    ''' </summary>
+    <Fact>
+    Public Sub IdahoTAX026_ListsTheStatesEmployeesWithTheQuartersWages_AndPrintsThem()
+        Dim rivera = co.AddEmployee("1", "Rivera", "ID")
+        Dim chen = co.AddEmployee("2", "Chen", "CA")
+        For m = 4 To 6
+            co.AddCheck(rivera, New Date(2024, m, 15), 2000D, "ID")
+            co.AddCheck(chen, New Date(2024, m, 15), 1500D, "CA")
+        Next
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("Idaho")
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of ID_TAX026)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox10")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(1)))
+
+        Assert.Equal({"6,000.00"}, shown)
+        Assert.Contains("Rivera", text)
+        Assert.Contains("6,000.00", text)
+        Assert.DoesNotContain("Chen", text)
     End Sub
 End Class
