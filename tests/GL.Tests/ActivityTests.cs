@@ -337,5 +337,20 @@ namespace GL.Tests
             Assert.Equal("LEDGER FOR THE BANK", GLCompany.Field<C1TextBox>(customize, "txtTitle").Text);
             customize.Dispose();
         }
+
+        [Fact]
+        public void MonthlyBudgets_SavesTheAmountTypedForAnAccountAndMonth()
+        {
+            frmSetMonthlyBudgets budgets = null;
+            GLCompany.Answering(() => budgets = new frmSetMonthlyBudgets());
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(budgets, "grdAccounts");
+            int year = int.Parse(GLCompany.Field<C1Combo>(budgets, "cmbYear").Text);
+            grid[Row(grid, "accountNumber", 7510), "balance"] = 400m;
+
+            GLCompany.Answering(() => GLCompany.Call(budgets, "btnSave_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+                Assert.Equal(400m, db.GL_Budget.Single(b => b.IdChartOfAccounts == company.AccountId(7510) && b.Year == year && b.Month == 1).MonthlyAmount);
+        }
     }
 }
