@@ -5,7 +5,7 @@ Module Module_NH
     ''' is reset to 0 and only grows by the amounts of the rows written.
     ''' </summary>
     Friend Sub Retrieve_NHES_Infomation(ByRef fg1 As C1.Win.C1FlexGrid.C1FlexGrid, datQuarterFirstDay As Date, datQuarterLastDay As Date, ByRef decTotalAmount As Decimal)
-        Dim strStateCode As String = ""
+        Dim strStateCode As String = GetStateCode(g_strState)
 
         fg1.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
         ' With no rows left, each added row is the last one, so Rows.Count - 1 addresses it below.
