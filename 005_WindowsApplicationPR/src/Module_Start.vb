@@ -75,6 +75,10 @@ Module Module_Start
         Using db As New MyDatabaseContext(strConnectionString)
             db.CreateDatabase()
             db.Main_SystemInfo.InsertOnSubmit(New Main_SystemInfo With {.Id = 1, .AmeVersion = g_NewVersion, .CreateDate = Now})
+            ' The payroll setup row (Id 1) the time card screens read and save: overtime after 8 hours
+            ' a day or 40 a week, double time after 12 a day or 60 a week, counted by the week.
+            db.PR_Setup.InsertOnSubmit(New PR_Setup With {.OvertimeTypeCalculation = 2, .DailyHoursOvertime = 8, .DailyHoursDoubletime = 12,
+                                                          .WeeklyHoursOvertime = 40, .WeeklyHoursDoubletime = 60, .CreateDate = Now})
             db.SubmitChanges()
         End Using
     End Sub

@@ -637,12 +637,12 @@ Partial Class PR_TimecardActivities
         Dim employee As Object
         Dim getNextEmployee As Boolean = False
         If Not IsNothing(mapCol) Then
-            ' The map items are read through late binding, so they must expose EmpID and
-            ' LastFirstName. Only the first item is used.
+            ' The map's entries are keyed by the employee's id, which both employee columns
+            ' hold. Only the first entry is used.
             For Each employee In mapCol
                 ' Show first employee
-                C1FlexGrid1(0, 1) = employee.EmpID
-                C1FlexGrid1(0, 2) = employee.LastFirstName
+                C1FlexGrid1(0, 1) = employee.Key
+                C1FlexGrid1(0, 2) = employee.Key
                 Exit For
             Next
         End If
@@ -655,11 +655,11 @@ Partial Class PR_TimecardActivities
         For Each employee In mapCol
             If getNextEmployee Then
                 ' Show next employee
-                C1FlexGrid1(0, 1) = employee.EmpID
-                C1FlexGrid1(0, 2) = employee.LastFirstName
+                C1FlexGrid1(0, 1) = employee.Key
+                C1FlexGrid1(0, 2) = employee.Key
                 Exit Sub
             Else
-                If employee.EmpID = C1FlexGrid1(0, 1) Then
+                If employee.Key = C1FlexGrid1(0, 1) Then
                     getNextEmployee = True
                 End If
             End If
@@ -675,7 +675,7 @@ Partial Class PR_TimecardActivities
             For Each employee In mapCol
                 ' When the current employee is first, intPrevEmployee still holds the current ID,
                 ' so the same employee stays selected.
-                If employee.EmpID = C1FlexGrid1(0, 1) Then
+                If employee.Key = C1FlexGrid1(0, 1) Then
                     getNextEmployee = True
                 End If
                 If getNextEmployee Then
@@ -684,7 +684,7 @@ Partial Class PR_TimecardActivities
                     C1FlexGrid1(0, 2) = intPrevEmployee
                     Exit Sub
                 End If
-                intPrevEmployee = employee.EmpID
+                intPrevEmployee = employee.Key
 
             Next
         End If
