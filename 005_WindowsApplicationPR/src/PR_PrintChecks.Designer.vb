@@ -355,7 +355,7 @@ Partial Class PR_PrintChecks
         Me.C1FlexGrid1.AllowEditing = False
         Me.C1FlexGrid1.AllowFiltering = True
         Me.C1FlexGrid1.BackColor = System.Drawing.Color.White
-        Me.C1FlexGrid1.ColumnInfo = "9,1,0,0,0,85,Columns:0{Width:68;Visible:False;}" & Global.Microsoft.VisualBasic.ChrW(9) & "1{Width:7;}" & Global.Microsoft.VisualBasic.ChrW(9) & "2{Width:6;}" & Global.Microsoft.VisualBasic.ChrW(9)
+        Me.C1FlexGrid1.ColumnInfo = "10,1,0,0,0,85,Columns:0{Width:68;Visible:False;}" & Global.Microsoft.VisualBasic.ChrW(9) & "1{Width:7;}" & Global.Microsoft.VisualBasic.ChrW(9) & "2{Width:6;}" & Global.Microsoft.VisualBasic.ChrW(9)
         Me.C1FlexGrid1.ExtendLastCol = True
         Me.C1FlexGrid1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
         Me.C1FlexGrid1.Location = New System.Drawing.Point(9, 202)
