@@ -158,7 +158,7 @@ namespace C1.Win.C1FlexGrid
             foreach (Row r in _rows._list) if (!rows.Contains(r)) { r._index = -1; r._grid = null; }
             if (_boundList != null)
                 foreach (object item in _boundList) rows.Add(new Row(this) { _dataItem = item, _bound = true });
-            while (rows.Count < _rows.Fixed) rows.Add(new Row(this));
+            while (rows.Count < _rows.Fixed + (HasNewRowTemplate ? 1 : 0)) rows.Add(new Row(this));
             _rows.Reorder(rows);
             _row = _rowSel = -1;
             RowsChanged();

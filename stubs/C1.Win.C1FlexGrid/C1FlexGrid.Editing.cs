@@ -217,7 +217,7 @@ namespace C1.Win.C1FlexGrid
                 CloseEditor();
                 if (!keepOld) SetData(row, col, value);
                 AfterEdit?.Invoke(this, new RowColEventArgs(row, col));
-                if (AllowAddNew && row == _rows.Count - 1 && row >= _rows.Fixed && !r._bound) _rows.Add();
+                if (HasNewRowTemplate && row == _rows.Count - 1 && row >= _rows.Fixed) _rows.Append();
                 if (hadFocus && CanFocus) Focus();
                 return true;
             }

@@ -77,7 +77,22 @@ namespace C1.Win.C1FlexGrid
 
         public bool AllowEditing { get; set; } = true;
         public bool AllowDelete { get; set; }
-        public bool AllowAddNew { get; set; }
+        private bool _allowAddNew;
+        /// <summary>An unbound grid keeps a new-row template as its last row (counted in Rows.Count);
+        /// editing it makes it a data row and adds the next template.</summary>
+        public bool AllowAddNew
+        {
+            get => _allowAddNew;
+            set
+            {
+                if (value == _allowAddNew) return;
+                _allowAddNew = value;
+                if (_boundList != null) return;
+                if (value) _rows.Append();
+                else if (_rows.Count > _rows.Fixed) _rows.RemoveRange(_rows.Count - 1, 1);
+            }
+        }
+        internal bool HasNewRowTemplate => _allowAddNew && _boundList == null;
         /// <summary>Shows a filter button in each column header that hides rows by value.</summary>
         public bool AllowFiltering { get; set; }
         public AllowDraggingEnum AllowDragging { get; set; }

@@ -305,7 +305,8 @@ namespace C1.Win.C1FlexGrid
 
         private RowCollection(List<Row> rows) : base(null, 20) { _list = rows; _snapshot = true; }
 
-        /// <summary>The number of rows, fixed rows included; setting it adds empty rows or drops rows at the end.</summary>
+        /// <summary>The number of rows, fixed rows included; setting it adds empty rows or drops rows at the end
+        /// (before the new-row template of an AllowAddNew grid, which stays last: 10 then gives 11).</summary>
         public override int Count
         {
             get => _list.Count;
@@ -313,19 +314,24 @@ namespace C1.Win.C1FlexGrid
             {
                 CheckOwned();
                 value = Math.Max(0, value);
-                if (value == _list.Count) return;
+                Row template = _grid.HasNewRowTemplate && _list.Count > _fixed ? _list[_list.Count - 1] : null;
+                if (value == _list.Count - (template != null ? 1 : 0)) return;
                 _grid.FinishEditing(true);
+                if (template != null) _list.RemoveAt(_list.Count - 1);
                 if (_fixed > value) _fixed = value;
                 while (_list.Count > value) { var r = _list[_list.Count - 1]; r._index = -1; r._grid = null; _list.RemoveAt(_list.Count - 1); }
                 while (_list.Count < value) { var r = new Row(_grid) { _index = _list.Count }; _list.Add(r); }
+                if (template != null) { template._index = _list.Count; _list.Add(template); }
                 _grid.RowsChanged();
             }
         }
 
         public Row this[int index] => _list[index];
 
-        /// <summary>Appends an empty row.</summary>
-        public Row Add()
+        /// <summary>Appends an empty row (before the new-row template of an AllowAddNew grid).</summary>
+        public Row Add() => _grid.HasNewRowTemplate && _list.Count > _fixed ? Insert(_list.Count - 1) : Append();
+
+        internal Row Append()
         {
             CheckOwned();
             _grid.FinishEditing(true);
@@ -374,6 +380,8 @@ namespace C1.Win.C1FlexGrid
         {
             CheckOwned();
             if (index < 0 || count < 0 || index + count > _list.Count) throw new ArgumentOutOfRangeException(nameof(index));
+            // the new-row template of an AllowAddNew grid stays
+            if (_grid.HasNewRowTemplate && index + count == _list.Count && index + count > _fixed) count--;
             if (count == 0) return;
             _grid.FinishEditing(true);
             for (int i = index; i < index + count; i++) { _list[i]._index = -1; _list[i]._grid = null; }
