@@ -151,6 +151,26 @@ Public Class Company
         End Using
     End Function
 
+    ''' <summary>Pays the employee a check of 11 December 2026 by the main window's gross-to-net entry, as the user does.</summary>
+    Public Sub PayGrossToNet(ByVal id As Long)
+        Dim before = Checks.Count
+        Answering(Sub(f)
+                      If AnswerYes(f) Then Return
+                      If TypeOf f Is PR_GTNEntries AndAlso f.Tag Is Nothing Then
+                          f.Tag = "typed"
+                          Dim gtn = DirectCast(f, PR_GTNEntries)
+                          gtn.C1DateEdit1.Value = New Date(2026, 12, 11)
+                          gtn.C1DateEdit2.Value = New Date(2026, 12, 5)
+                          gtn.C1DateEdit3.Value = New Date(2026, 12, 11)
+                          gtn.C1FlexGrid6(0, 1) = id
+                          gtn.ComboBox4.SelectedIndex = 0
+                          Later(f, gtn.ActOk)
+                      ElseIf TypeOf f Is PR_GTNEntries AndAlso Checks.Count > before Then
+                          f.Close()
+                      End If
+                  End Sub, Sub() Press("ActGTN"))
+    End Sub
+
     ''' <summary>Clicks the main window's ribbon button of this name, as a click on its view does.</summary>
     Public Sub Press(ByVal name As String)
         Dim item = DirectCast(GetType(MainFormPR).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Main), RibbonItem)

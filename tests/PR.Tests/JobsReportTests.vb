@@ -1,0 +1,35 @@
+Imports System.Windows.Forms
+Imports WindowsApplication_PR
+
+''' <summary>The payroll reports of the main window's ribbon, from the company's checks to the report viewer.</summary>
+<Collection("PR")>
+Public Class JobsReportTests
+    Implements IDisposable
+
+    Private ReadOnly co As New Company("PA,CA")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        co.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PayrollRegister_PrintsTheChecksOfTheDates()
+        co.AddBusiness()
+        co.PayGrossToNet(co.AddEmployee("101", "Lee", "PA", 25D, 40))
+
+        Dim text = Company.PrintedText(Sub(f)
+                                           If TypeOf f Is PR_Register AndAlso f.Tag Is Nothing Then
+                                               f.Tag = "printing"
+                                               Company.Later(f, f.Controls.OfType(Of Button).Single(Function(b) b.Text = "Print"))
+                                           ElseIf Company.Describe(f).Contains("Occured Error") Then
+                                               ' The report builder also hands its file to the system's PDF reader, which this machine has not.
+                                               f.Close()
+                                           ElseIf TypeOf f Is PR_Register Then
+                                               f.Close()
+                                           End If
+                                       End Sub, Sub() co.Press("ActPR_Register"))
+        Assert.Contains("Payroll Register Report", text)
+        Assert.Contains("Lee, Ann", text)
+        Assert.Contains("811.80", text)
+    End Sub
+End Class
