@@ -3,7 +3,7 @@ Imports System.Math
 Imports C1.Win.C1FlexGrid
 Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Class PR_EmployerAnnualSWTReport
-    Private Sub ActCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
     Private Sub PR_EmployerAnnualSWTReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
