@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("California,Idaho,Missouri,North Carolina,Rhode Island,Virginia")
+    Private ReadOnly co As New TaxFormCompany("California,Idaho,Missouri,New Hampshire,North Carolina,Rhode Island,Virginia")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -203,5 +203,32 @@ Public Class TaxFormStateTests
         Assert.Contains("Rivera", text)
         Assert.Contains("6,000.00", text)
         Assert.DoesNotContain("Chen", text)
+    End Sub
+
+    ''' <summary>New Hampshire's NHES lists the employees of the state with the quarter's wages on its wage page, and prints them.</summary>
+    <Fact>
+    Public Sub NewHampshireNHES_ListsTheStatesEmployeesWithTheQuartersWages_AndPrintsThem()
+        Dim rivera = co.AddEmployee("1", "Rivera", "NH")
+        Dim chen = co.AddEmployee("2", "Chen", "CA")
+        For m = 4 To 6
+            co.AddCheck(rivera, New Date(2024, m, 15), 2500D, "NH")
+            co.AddCheck(chen, New Date(2024, m, 15), 1500D, "CA")
+        Next
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("New Hampshire")
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of NH_NHES)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox13", "TextBox37")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(2)))
+
+        Assert.Equal({"7,500.00", "7,500.00"}, shown)
+        Assert.Contains("RIVERA", text.ToUpper)
+        Assert.DoesNotContain("CHEN", text.ToUpper)
     End Sub
 End Class
