@@ -4,7 +4,7 @@ Imports System.Data.Linq
 Partial Module Module_OR
     Friend Function GetSubjectWagesForSTT(ByVal datFirstDay As Date, ByVal datLastDay As Date) As Decimal
         Dim dcTotalEmployeeWage As Decimal = 0
-        Dim strState As String = g_strState
+        Dim strState As String = GetStateCode(g_strState)
         Dim db As New MyDatabaseContext(g_strConnectionString)
         db.ObjectTrackingEnabled = False
         Dim itemCheck As Object = Nothing

@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("California,Idaho,Missouri,New Hampshire,North Carolina,Rhode Island,Virginia")
+    Private ReadOnly co As New TaxFormCompany("California,Idaho,Missouri,New Hampshire,North Carolina,Oregon,Rhode Island,Virginia")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -230,5 +230,37 @@ Public Class TaxFormStateTests
         Assert.Equal({"7,500.00", "7,500.00"}, shown)
         Assert.Contains("RIVERA", text.ToUpper)
         Assert.DoesNotContain("CHEN", text.ToUpper)
+    End Sub
+
+    ''' <summary>
+    ''' Oregon's statewide transit tax return (STT-A, from the state group's menu) totals the
+    ''' quarter's wages of the pay lines whose state other tax is Oregon's (code OR); its print shows the
+    ''' company.
+    ''' </summary>
+    <Fact>
+    Public Sub OregonSTT_TotalsTheQuartersWagesUnderTheStatesTransitTax()
+        Dim rivera = co.AddEmployee("1", "Rivera", "OR")
+        For m = 4 To 6
+            Dim check = co.AddCheck(rivera, New Date(2024, m, 15), 3000D, "OR")
+            Using db = co.Context()
+                db.PR_PayInformation.Single(Function(x) x.PostID = check).StateOtherCode = "OR"
+                db.SubmitChanges()
+            End Using
+        Next
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("Oregon")
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of OR_STT_A_19)(f)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox9")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, DirectCast(group.Items(5), C1.Win.C1Ribbon.RibbonMenu).Items(2)))
+
+        Assert.Equal({"9,000.00"}, shown)
+        Assert.Contains("Sample Payroll Co", text)
     End Sub
 End Class
