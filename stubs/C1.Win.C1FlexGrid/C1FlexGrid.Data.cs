@@ -319,10 +319,21 @@ namespace C1.Win.C1FlexGrid
                        && (groupFrom < 0 || SameGroup(data[start], data[end + 1], groupFrom, groupTo))) end++;
                 decimal total = 0;
                 for (int i = start; i <= end; i++) total += ToDecimal(CellValue(data[i], totalOn));
+                var group = data.GetRange(start, end - start + 1);
+                // the total row an earlier call made for this group and level, beside it, takes this column's total too
+                Row made = SubtotalPosition == SubtotalPositionEnum.AboveData ? (result.Count > fixedRows ? result[result.Count - 1] : null)
+                    : end + 1 < data.Count ? data[end + 1] : null;
+                if (made != null && made._subtotal && made.Node.Level == level)
+                {
+                    result.AddRange(group);
+                    FillTotalRow(made, group[0], groupFrom, totalOn, total, null);
+                    last = made.Node;
+                    start = end + 1;
+                    continue;
+                }
                 var node = new Row(this) { _subtotal = true };
                 node.IsNode = true;
                 node.Node.Level = level;
-                var group = data.GetRange(start, end - start + 1);
                 if (SubtotalPosition == SubtotalPositionEnum.AboveData) { result.Add(node); result.AddRange(group); }
                 else { result.AddRange(group); result.Add(node); }
                 FillTotalRow(node, group[0], groupFrom, totalOn, total, caption);
