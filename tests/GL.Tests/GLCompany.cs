@@ -4,6 +4,7 @@ using System.IO;
 using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
+using System.Xml.Linq;
 using WindowsApplication_GL;
 
 namespace GL.Tests
@@ -12,7 +13,8 @@ namespace GL.Tests
     /// A throw-away company "01" in a temporary folder, started the way GL starts: the settings
     /// file AMEConfigSettings.xml in the working folder names the data folder, the company
     /// database is created from the data model, and frmGLMain is built with its six arguments.
-    /// The company has a chart of accounts in twelve groups and one checking account on 1010.
+    /// The company has AP's default chart of accounts (COATemplates/CoATemplate.xml, which GL's build
+    /// copies beside the tests) and one checking account on 1010.
     /// </summary>
     public class GLCompany : IDisposable
     {
@@ -51,29 +53,27 @@ namespace GL.Tests
 
         private static void SeedChartOfAccounts(MyDatabaseContext db)
         {
-            var groups = new (string name, double from, double to)[]
+            // AP's default chart, saved as frmCreateDefaultCOA saves it: a group for each SUMMARY row
+            // that has a "Total <name>" TOTAL row, numbered 1, 2, 3... in that order, and each NONE
+            // row as an account of the group its idGroup names.
+            List<XElement> rows = XDocument.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "COATemplates", "CoATemplate.xml")).Root.Elements().ToList();
+            foreach (XElement header in rows.Where(r => (string)r.Element("type") == "SUMMARY"))
             {
-                ("Cash", 1000, 1399), ("Accounts Receivable", 1400, 1599), ("Inventory and Fixed Assets", 1600, 1999),
-                ("Accounts Payable", 2000, 2499), ("Other Liabilities", 2500, 2699), ("Capital", 2700, 2999),
-                ("Sales", 3000, 3999), ("Other Income", 4000, 4999), ("Cost of Sales", 5000, 6999),
-                ("Payroll Expenses", 7000, 7499), ("Operating Expenses", 7500, 7999), ("Other Expenses", 8000, 9999)
-            };
-            foreach (var g in groups)
-                db.GL_GroupChartOfAccounts.InsertOnSubmit(new GL_GroupChartOfAccounts
-                {
-                    HeaderName = g.name, TotalName = "Total " + g.name, HeaderAccount = g.from, TotalAccount = g.to,
-                    SubGroup = false, ConsolidateThru = 0
-                });
-            db.SubmitChanges();
-            var accounts = new (double number, string name, int group)[]
-            {
-                (1010, "Cash - General", 1), (2720, "Retained Earnings", 6), (3010, "Sales", 7),
-                (5010, "Cost of Goods Sold", 9), (7510, "Rent", 11)
-            };
-            foreach (var a in accounts)
+                XElement total = rows.FirstOrDefault(r => (string)r.Element("type") == "TOTAL" && (string)r.Element("accountName") == "Total " + (string)header.Element("accountName"));
+                if (total != null)
+                    db.GL_GroupChartOfAccounts.InsertOnSubmit(new GL_GroupChartOfAccounts
+                    {
+                        HeaderName = (string)header.Element("accountName"), TotalName = (string)total.Element("accountName"),
+                        HeaderAccount = (double)header.Element("account"), TotalAccount = (double)total.Element("account"),
+                        SubGroup = false, ConsolidateThru = 0
+                    });
+                db.SubmitChanges();
+            }
+            foreach (XElement account in rows.Where(r => (string)r.Element("type") == "NONE"))
                 db.GL_ChartOfAccounts.InsertOnSubmit(new GL_ChartOfAccounts
                 {
-                    AccountNumber = a.number, AccountName = a.name, IdGroup = a.group, AccountActive = true,
+                    AccountNumber = (double)account.Element("account"), AccountName = (string)account.Element("accountName"),
+                    IdGroup = (long)account.Element("idGroup"), AccountActive = true,
                     AccountCashFlow = 0, AccountConsolidateThru = 0, AccountType = 0
                 });
             db.SubmitChanges();
@@ -90,7 +90,7 @@ namespace GL.Tests
             PostEntry(db, new DateTime(2026, 6, 15), "June rent", 7510, 1010, 400m);
         }
 
-        private static void PostEntry(MyDatabaseContext db, DateTime date, string description, double debit, double credit, decimal amount)
+        public static void PostEntry(MyDatabaseContext db, DateTime date, string description, double debit, double credit, decimal amount)
         {
             GL_Ledger ledger = new GL_Ledger { EntryDate = date, VendorItemDesc = description, TotalAmount = amount, CheckNumber = "", CreateDate = date };
             db.GL_Ledger.InsertOnSubmit(ledger);

@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.Linq;
 using C1.Win.C1Input;
 using WindowsApplication_GL.Business_Layer;
@@ -30,6 +31,41 @@ namespace GL.Tests
 
             Assert.Equal(-1000m, rows.Single(r => r.accountNumber == company.AccountId(3010)).fromToAccountTotal);
             Assert.Equal(400m, rows.Single(r => r.accountNumber == company.AccountId(7510)).ytdAccountTotal);
+        }
+
+        [Fact]
+        public void IncomeStatement_OfTheDefaultChart_PrintsOtherIncomeAsIncomeAndAddsItToNetIncome()
+        {
+            double interest;
+            using (MyDatabaseContext db = company.Db())
+            {
+                interest = db.GL_ChartOfAccounts.Single(c => c.AccountName == "Interest Income").AccountNumber.Value;
+                GLCompany.PostEntry(db, new DateTime(2026, 6, 20), "Bank interest", 1010, interest, 50m);
+            }
+            try
+            {
+                frmReportPLNew report = new frmReportPLNew();
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), optionsChosen = "IS1|" };
+                GLCompany.Call(report, "GetAllAccountEntries", options);
+
+                var rows = (List<ReportPLTable>)GLCompany.Call(report, "buildDataForPLReport", options);
+
+                Assert.Equal(50m, rows.Single(r => r.accountName.Trim() == "Interest Income").fromToAccountTotal);
+                Assert.Equal(50m, rows.Single(r => r.accountName.Trim() == "Total Other Income").fromToAccountTotal);
+                Assert.Equal(400m, rows.Single(r => r.accountName.Trim() == "Total Operating Expenses").fromToAccountTotal);
+                Assert.Equal(650m, rows.Last(r => r.accountType == "grp").fromToAccountTotal);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "Bank interest");
+                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    db.SubmitChanges();
+                }
+            }
         }
 
         [Fact]
