@@ -114,14 +114,14 @@ Partial Module Module_WA
                     decAmount = 0.0
                     intTotalWorkingMinutes = 0
                     If lsPreTaxInfo.Count = 0 Then
-                        lsNotHaveTimeInfo = lsPayInfo.Where(Function(t) t.empID.Equals(CurrentEmployeeID) AndAlso t.SUICode.Equals(g_strState)).ToList()
+                        lsNotHaveTimeInfo = lsPayInfo.Where(Function(t) t.empID.Equals(CurrentEmployeeID) AndAlso t.SUICode.Equals(strState)).ToList()
                     Else
                         ' lsPreTaxInfo holds every employee's deductions, so the employee and
                         ' state filter is applied again after the Union. Union only compiles
                         ' because both projections have the same field names, types and order.
-                        lsNotHaveTimeInfo = lsPayInfo.Where(Function(t) t.empID.Equals(CurrentEmployeeID) AndAlso t.SUICode.Equals(g_strState)) _
+                        lsNotHaveTimeInfo = lsPayInfo.Where(Function(t) t.empID.Equals(CurrentEmployeeID) AndAlso t.SUICode.Equals(strState)) _
                             .Union(lsPreTaxInfo).OrderBy(Function(item3) item3.CheckDate) _
-                            .Where(Function(item1) item1.empID.Equals(CurrentEmployeeID) AndAlso item1.SUICode.Equals(g_strState)).ToList()
+                            .Where(Function(item1) item1.empID.Equals(CurrentEmployeeID) AndAlso item1.SUICode.Equals(strState)).ToList()
                     End If
 
                     For intTime As Object = 0 To lsNotHaveTimeInfo.Count - 1
