@@ -89,7 +89,7 @@ Partial Class CT_CT_941_20
                 somAmount = (From WN In AMDB.Main_CheckRegister, Ded In AMDB.PR_DeductionInformation
                              Where WN.CheckDate = CDate(strDate) AndAlso
                                    Ded.PostID = WN.Id AndAlso
-                                   Ded.StateCode.Equals(strState) AndAlso
+                                   Ded.StateCode.Equals(GetStateCode(strState)) AndAlso
                                    Ded.IdDescription.Equals(20)
                              Select Ded.Amount).Sum
 

@@ -39,7 +39,7 @@ Class NV_NUCS_4073
     End Sub
     Private Sub AddEmployeeSUIInfo(ByVal datQuarterFirstDay As DateTime, ByVal datQuarterLastDay As DateTime)
         Dim _strState As String
-        _strState = g_strState
+        _strState = GetStateCode(g_strState)
         ' The grid is emptied first because CheckBox2 reloads the whole form through
         ' RetrieveInfomation.
         C1FlexGrid1.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
