@@ -186,6 +186,9 @@ Public Class Company
     Public Shared Sub Answering(ByVal answer As Action(Of Form), ByVal job As Action)
         Dim timer As New Timer With {.Interval = 150}
         Dim failure As Exception = Nothing
+        ' The windows handed over, disposed here once the job is over rather than by the finalizer
+        ' (Mono's finalizer lays out a disposed owner and fails at the end of the run).
+        Dim seen As New List(Of Form)
         Dim started = Date.Now
         AddHandler timer.Tick, Sub()
                                    Dim windows = Application.OpenForms.Cast(Of Form).Where(Function(w) w.Modal AndAlso w.Visible).ToList
@@ -195,6 +198,7 @@ Public Class Company
                                            windows.ForEach(Sub(w) w.Close())
                                            Return
                                        End If
+                                       seen.AddRange(windows.Except(seen))
                                        windows.ForEach(answer)
                                    Catch ex As Exception
                                        failure = ex
@@ -206,6 +210,9 @@ Public Class Company
         Finally
             timer.Stop()
             timer.Dispose()
+            For Each w In seen.Where(Function(f) Not f.IsDisposed).Reverse
+                w.Dispose()
+            Next
         End Try
         If failure IsNot Nothing Then Throw New Exception("while answering: " & failure.Message, failure)
     End Sub

@@ -32,4 +32,20 @@ Public Class JobsReportTests
         Assert.Contains("Lee, Ann", text)
         Assert.Contains("811.80", text)
     End Sub
+    <Fact>
+    Public Sub EmployeeList_PrintsTheEmployeesAsTheListShowsThem()
+        co.AddEmployee("101", "Lee", "PA", 25D, 40)
+
+        Dim report = Company.ReportText(Sub(f)
+                                            If TypeOf f Is PR_ActivitiesForm AndAlso f.Tag Is Nothing Then
+                                                f.Tag = "printing"
+                                                Company.Later(f, DirectCast(f, PR_ActivitiesForm).ActPrint)
+                                            ElseIf TypeOf f Is PR_ActivitiesForm Then
+                                                f.Close()
+                                            End If
+                                        End Sub, Sub() co.Press("RibbonButton3"))
+        Assert.Contains("Employee ID | Last Name | First Name", report)
+        Assert.Contains("101 | Lee | Ann", report)
+    End Sub
+
 End Class
