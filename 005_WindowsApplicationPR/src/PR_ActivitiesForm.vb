@@ -613,7 +613,7 @@ Partial Class PR_ActivitiesForm
         End If
     End Sub
 
-    Private Sub C1FlexGrid1_OwnerDrawCell(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs)
+    Private Sub C1FlexGrid1_OwnerDrawCell(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs) Handles C1FlexGrid1.OwnerDrawCell
         ' Numbers the data rows in the last fixed column. With one fixed row, grid row 1 shows 1
         ' and row 5 shows 5. The header cell is not changed.
         If e.Row >= C1FlexGrid1.Rows.Fixed And e.Col = C1FlexGrid1.Cols.Fixed - 1 Then

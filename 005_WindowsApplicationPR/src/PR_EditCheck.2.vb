@@ -8,7 +8,7 @@ Partial Friend Class PR_EditCheck
     ''' Order matters here: the lists and grid layouts are built first, then the check and employee
     ''' data are loaded, and totals are recalculated only at the end.
     ''' </summary>
-    Private Sub PR_EditCheck_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PR_EditCheck_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
         GetCheckingAccountList(ComboBox2)

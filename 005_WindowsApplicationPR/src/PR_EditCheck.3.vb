@@ -123,7 +123,7 @@ Partial Class PR_EditCheck
 
     End Sub
 
-    Private Sub ActivitiesForm_KeyDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ActivitiesForm_KeyDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(NSC(949100))
         End If

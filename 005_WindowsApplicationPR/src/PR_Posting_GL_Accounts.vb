@@ -183,7 +183,7 @@ Friend Class PR_Posting_GL_Accounts
 
     End Sub
 
-    Private Sub cmbDepartment_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cmbDepartment_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbDepartment.KeyDown
 
         If cmbDepartment.DroppedDown = False Then
             If e.KeyCode = Keys.Enter Then

@@ -130,7 +130,7 @@ Class PR_TimecardReport
         End Select
     End Sub
 
-    Private Sub C1FlexGrid2_OwnerDrawCell(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs)
+    Private Sub C1FlexGrid2_OwnerDrawCell(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs) Handles C1FlexGrid2.OwnerDrawCell
         If e.Row >= C1FlexGrid2.Rows.Fixed And e.Col = C1FlexGrid2.Cols.Fixed - 1 Then
             Dim i As Integer
             ' Numbers data rows from 1, so the first row below the fixed rows shows "1".

@@ -53,7 +53,7 @@ Partial Class PR_UnPostingFromGL
         End Try
     End Sub
 
-    Private Sub C1FlexGrid_OwnerDrawCell(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs)
+    Private Sub C1FlexGrid_OwnerDrawCell(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs) Handles C1FlexGridActivities.OwnerDrawCell
         ' Writes a 1-based row number into the last fixed column; with one fixed row, grid row 1
         ' shows "1".
         If e.Row >= C1FlexGridActivities.Rows.Fixed And e.Col = C1FlexGridActivities.Cols.Fixed - 1 Then

@@ -186,7 +186,7 @@ Friend Class PR_VacationAndSickUpdate
         End Try
     End Sub
 
-    Private Sub C1FlexGrid1_OwnerDrawCell(sender As Object, e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs)
+    Private Sub C1FlexGrid1_OwnerDrawCell(sender As Object, e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs) Handles C1FlexGrid1.OwnerDrawCell
         If e.Row >= C1FlexGrid1.Rows.Fixed And e.Col = C1FlexGrid1.Cols.Fixed - 1 Then
             ' With one fixed row, grid row 1 is numbered 1, row 2 is numbered 2, and so on.
             Dim lngRowNumber As Integer = e.Row - C1FlexGrid1.Rows.Fixed + 1
