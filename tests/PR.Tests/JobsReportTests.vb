@@ -48,4 +48,29 @@ Public Class JobsReportTests
         Assert.Contains("101 | Lee | Ann", report)
     End Sub
 
+    <Fact>
+    Public Sub EmployerAnnualSWT_TotalsEachMonthsWagesAndStateWithholding()
+        co.AddBusiness()
+        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+        Using db = co.Context()
+            ' An employee subject to the state's unemployment tax, as the report lists them.
+            db.PR_EmployeeInfo.Single.SUI = True
+            db.SubmitChanges()
+        End Using
+        co.PayGrossToNet(id)
+
+        Dim report = Company.ReportText(Sub(f)
+                                            If TypeOf f Is PR_EmployerAnnualSWTReport AndAlso f.Tag Is Nothing Then
+                                                f.Tag = "chosen"
+                                                Dim swt = DirectCast(f, PR_EmployerAnnualSWTReport)
+                                                swt.ComboBox1.SelectedItem = "2026"
+                                                swt.ComboBox2.SelectedItem = "PA"
+                                                Company.Later(f, swt.ActOk)
+                                            ElseIf TypeOf f Is PR_EmployerAnnualSWTReport Then
+                                                f.Close()
+                                            End If
+                                        End Sub, Sub() co.Press("RibbonButton44"))
+        Assert.Contains("December | 1,000.00 | 1,000.00 | 30.70", report)
+    End Sub
+
 End Class
