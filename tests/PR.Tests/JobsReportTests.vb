@@ -73,4 +73,29 @@ Public Class JobsReportTests
         Assert.Contains("December | 1,000.00 | 1,000.00 | 30.70", report)
     End Sub
 
+    <Fact>
+    Public Sub EmployerAnnualSUI_ListsEachEmployeesStateUnemploymentWages()
+        co.AddBusiness()
+        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+        Using db = co.Context()
+            db.PR_EmployeeInfo.Single.SUI = True
+            db.SubmitChanges()
+        End Using
+        co.PayGrossToNet(id)
+
+        Dim report = Company.ReportText(Sub(f)
+                                            If TypeOf f Is PR_EmployerAnnualSUIReport AndAlso f.Tag Is Nothing Then
+                                                f.Tag = "chosen"
+                                                Dim sui = DirectCast(f, PR_EmployerAnnualSUIReport)
+                                                sui.ComboBox1.SelectedItem = "2026"
+                                                sui.ComboBox2.SelectedItem = "PA"
+                                                Company.Later(f, sui.ActOk)
+                                            ElseIf TypeOf f Is PR_EmployerAnnualSUIReport Then
+                                                f.Close()
+                                            End If
+                                        End Sub, Sub() co.Press("RibbonButton43"))
+        ' Employee, name (its separators are hidden strings), wages subject to the tax, other wages.
+        Assert.Matches("\| 101 \| Lee\S*Ann\S* \| 1000\.00 \| 0 \|", report)
+    End Sub
+
 End Class
