@@ -69,6 +69,40 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void TwelveMonthStatement_NetIncomeSumsTheGroupTotals()
+        {
+            using (MyDatabaseContext db = company.Db())
+            {
+                GLCompany.PostEntry(db, new DateTime(2026, 6, 20), "Goods bought", 5010, 1010, 300m);
+                GLCompany.PostEntry(db, new DateTime(2026, 6, 20), "Bank interest", 1010, 7910, 50m);
+            }
+            try
+            {
+                frmReportPL12MonthNew report = new frmReportPL12MonthNew();
+                GLCompany.Call(report, "initData");
+                ReportOptions options = new ReportOptions { endDate = new DateTime(2026, 6, 30), optionsChosen = "Screen Preview" };
+                GLCompany.Call(report, "getAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPL12MonthTable>)GLCompany.Call(report, "buildDataForPL12MonthReport", options);
+
+                // June 2026 is the twelfth column: 1,000 sales - 300 cost of sales - 400 rent + 50 interest.
+                Assert.Equal(350m, rows.Single(r => r.accountType == "X3").month12Totals);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => l.VendorItemDesc == "Goods bought" || l.VendorItemDesc == "Bank interest").ToList())
+                    {
+                        db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                        db.GL_Ledger.DeleteOnSubmit(ledger);
+                    }
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void AccountActivity_ReadsOnlyTheOneAccountNamed()
         {
             var rows = new GLController().populateAccountActivityTable(new ReportOptions

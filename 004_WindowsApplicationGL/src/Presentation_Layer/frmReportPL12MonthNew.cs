@@ -1396,13 +1396,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         /// <summary>
         /// Subtracts the cost of sales group from the sales group by the subtraction operator on
-        /// ReportPL12MonthTable, using each group's "X4" header row. A missing group is treated as
+        /// ReportPL12MonthTable, using each group's last "X6" row, its total. A missing group is treated as
         /// an empty row.
         /// </summary>
         private ReportPL12MonthTable setGrossProfitTotals(string totalName)
         {
-            ReportPL12MonthTable salesGroupTemp = salesGroup.Find(i => i.accountType == "X4");
-            ReportPL12MonthTable costOfSalesGroupTemp = costOfSalesGroup.Find(i => i.accountType == "X4");
+            ReportPL12MonthTable salesGroupTemp = salesGroup.FindLast(i => i.accountType == "X6");
+            ReportPL12MonthTable costOfSalesGroupTemp = costOfSalesGroup.FindLast(i => i.accountType == "X6");
             ReportPL12MonthTable grossProfitTotals = new ReportPL12MonthTable();
             if (salesGroupTemp == null)
                 salesGroupTemp = new ReportPL12MonthTable();
@@ -1420,9 +1420,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private ReportPL12MonthTable setNetOperatingIncomeTotals(string totalName)
         {
-            ReportPL12MonthTable salesGroupTemp = salesGroup.Find(i => i.accountType == "X4");
-            ReportPL12MonthTable costOfSalesGroupTemp = costOfSalesGroup.Find(i => i.accountType == "X4");
-            ReportPL12MonthTable operatingExpenseGroupTemp = operatingExpenseGroup.Find(i => i.accountType == "X4");
+            ReportPL12MonthTable salesGroupTemp = salesGroup.FindLast(i => i.accountType == "X6");
+            ReportPL12MonthTable costOfSalesGroupTemp = costOfSalesGroup.FindLast(i => i.accountType == "X6");
+            ReportPL12MonthTable operatingExpenseGroupTemp = operatingExpenseGroup.FindLast(i => i.accountType == "X6");
             ReportPL12MonthTable netOperatingIncomeTotals = new ReportPL12MonthTable();
             if (salesGroupTemp == null)
                 salesGroupTemp = new ReportPL12MonthTable();
@@ -1447,11 +1447,11 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private ReportPL12MonthTable setNetIncomeOrLossTotals(string totalName)
         {
-            ReportPL12MonthTable salesGroupTemp = salesGroup.Find(i => i.accountType == "X4");
-            ReportPL12MonthTable costOfSalesGroupTemp = costOfSalesGroup.Find(i => i.accountType == "X4");
-            ReportPL12MonthTable operatingExpenseGroupTemp = operatingExpenseGroup.Find(i => i.accountType == "X4");
-            ReportPL12MonthTable otherIncomeGroupTemp = otherIncomeGroup.Find(i => i.accountType == "X4");
-            ReportPL12MonthTable otherExpensesGroupTemp = otherExpensesGroup.Find(i => i.accountType == "X4");
+            ReportPL12MonthTable salesGroupTemp = salesGroup.FindLast(i => i.accountType == "X6");
+            ReportPL12MonthTable costOfSalesGroupTemp = costOfSalesGroup.FindLast(i => i.accountType == "X6");
+            ReportPL12MonthTable operatingExpenseGroupTemp = operatingExpenseGroup.FindLast(i => i.accountType == "X6");
+            ReportPL12MonthTable otherIncomeGroupTemp = otherIncomeGroup.FindLast(i => i.accountType == "X6");
+            ReportPL12MonthTable otherExpensesGroupTemp = otherExpensesGroup.FindLast(i => i.accountType == "X6");
 
             if (salesGroupTemp == null)
                 salesGroupTemp = new ReportPL12MonthTable();
