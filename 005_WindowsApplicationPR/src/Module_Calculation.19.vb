@@ -6,6 +6,7 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_Calculation
     Friend Function GetStateDeductionAmountExept1099(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal strState As String, ByVal DeductionId As PR_DeductionDefault) As Decimal
         Dim decReturn As Decimal = 0
+        Dim strCode As String = GetStateCode(strState)
 
         Try
             Dim db As New MyDatabaseContext(g_strConnectionString)
@@ -17,7 +18,7 @@ Partial Module Module_Calculation
                              Where _
                              d.CheckDate >= datFirstDay And d.CheckDate <= datLastDay And
                              d.PR_EmployeeInfo.EmpType <> 3 AndAlso Not d.CheckVoid AndAlso
-                             d.CheckType.Equals(2) And ded.StateCode = strState And
+                             d.CheckType.Equals(2) And (ded.StateCode = strState Or ded.StateCode = strCode) And
                              ded.PostID = d.Id And
                              ded.IdDescription = DeductionId
                              Select ded.Amount).Sum

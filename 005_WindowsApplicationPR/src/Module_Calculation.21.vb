@@ -14,6 +14,7 @@ Partial Module Module_Calculation
     ''' </summary>
     Function GetStateDeductionAmountExept1099ForAllEmployees(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal strState As String, ByVal DeductionId As PR_DeductionDefault) As Decimal
         Dim decResult As Decimal = 0
+        Dim strCode As String = GetStateCode(strState)
         Try
             Using _dbEncore = New MyDatabaseContext(Utility.g_strConnectionString)
                 ' The query only reads, so change tracking is off.
@@ -27,7 +28,7 @@ Partial Module Module_Calculation
                                     x.target.CheckDate <= datLastDay And
                                                                 x.target.PR_EmployeeInfo.EmpType <> 3 AndAlso
                                                                 Not x.target.CheckVoid AndAlso
-                                                                             x.target.CheckType.Equals(2) And x.targetDed.StateCode = strState And
+                                                                             x.target.CheckType.Equals(2) And (x.targetDed.StateCode = strState Or x.targetDed.StateCode = strCode) And
                                                                               x.targetDed.PostID = x.target.Id And x.targetDed.IdDescription = DeductionId) _
                                       .Sum(Function(x) x.targetDed.Amount).GetValueOrDefault
 

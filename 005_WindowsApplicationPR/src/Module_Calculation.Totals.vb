@@ -411,7 +411,8 @@ Partial Module Module_Calculation
                 Dim byEmployee = From line In lines
                                  Where IsSameState(line.SUICode, strState) AndAlso IsSubject(flags, line, Function(x) x.SUI) AndAlso
                                        line.Main_CheckRegister.PR_EmployeeInfo IsNot Nothing AndAlso line.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
-                                 Group line By emp = line.Main_CheckRegister.PR_EmployeeInfo Into Group
+                                 Group line By empId = line.Main_CheckRegister.IdEmployee Into Group
+                                 Let emp = Group.First.Main_CheckRegister.PR_EmployeeInfo
                                  Order By emp.LName, emp.FName
                 For Each g In byEmployee
                     Dim before As Decimal = g.Group.Where(Function(l) l.Main_CheckRegister.CheckDate < datFirstDay).Sum(Function(l) l.TotalAmount.GetValueOrDefault)

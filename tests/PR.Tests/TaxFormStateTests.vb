@@ -263,4 +263,24 @@ Public Class TaxFormStateTests
         Assert.Equal({"9,000.00"}, shown)
         Assert.Contains("Sample Payroll Co", text)
     End Sub
+    ''' <summary>
+    ''' The state totals the returns share take the state by its name while the checks hold its
+    ''' code: all of an employee's checks of the quarter withhold for the state, and the employee
+    ''' paid three times is one row whose wages use up the year's unemployment base together.
+    ''' </summary>
+    <Fact>
+    Public Sub StateTotals_MatchTheStatesCode_AndTakeEachEmployeesChecksTogether()
+        Dim rivera = co.AddEmployee("1", "Rivera", "AZ")
+        For m = 1 To 3
+            co.AddCheck(rivera, New Date(2024, m, 15), 2000D, "AZ", (PR_DeductionDefault._StateWT, 60D))
+        Next
+
+        Assert.Equal(180D, GetStateDeductionAmountExept1099ForAllEmployees(New Date(2024, 1, 1), New Date(2024, 3, 31), "Arizona", PR_DeductionDefault._StateWT))
+        Assert.Equal(180D, GetStateDeductionAmountExept1099(New Date(2024, 1, 1), New Date(2024, 3, 31), "Arizona", PR_DeductionDefault._StateWT))
+        Using grid As New C1.Win.C1FlexGrid.C1FlexGrid
+            Assert.Equal(6000D, FillEmployeeSUIWages(grid, New Date(2024, 1, 1), New Date(2024, 3, 31), "Arizona", 5000D))
+            Assert.Equal(2, grid.Rows.Count)
+            Assert.Equal({"Rivera", "6,000.00", "1,000.00", "5,000.00"}, {grid(1, 2), grid(1, 5), grid(1, 6), grid(1, 7)})
+        End Using
+    End Sub
 End Class
