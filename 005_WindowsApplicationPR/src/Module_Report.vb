@@ -137,9 +137,10 @@ Partial Module Module_Report
             RetrieveCompanyInfomation(htCompany)
 
             Dim qCurrentState = GetStateID(strState, PR_StateIDType._SWTID)
+            Dim strCode As String = GetStateCode(strState)
 
             Dim qPrint = From P In db.PR_EmployeeInfo _
-                        Where P.StateCode.Equals(strState) _
+                        Where (P.StateCode.Equals(strState) Or P.StateCode.Equals(strCode)) _
                         And P.DateHired >= strDate1 And P.DateHired <= strDate2 _
                         Order By P.LName Select P
 

@@ -22,6 +22,10 @@ Partial Friend Class PR_ReportC1PrintDocument
             SetupReportTitle(C1PrintDocument1, Me.Text, g_strReportParameters & "", g_chrFS)
             If fgTemp1 IsNot Nothing Then AddGridTable(C1PrintDocument1, fgTemp1)
             If fgTemp2 IsNot Nothing Then AddGridTable(C1PrintDocument1, fgTemp2)
+            ' Reports the caller hands on by index and parameters alone are drawn by their builder
+            ' to a PDF of their own: 10 new employees (from|to|state|date of birth).
+            Dim p() As String = (g_strReportParameters & "").Split("|"c)
+            If g_ReportIndex = 10 Then PrintNewEmployeeReport(New C1.C1Pdf.C1PdfDocument, p(0), p(1), p(2), CBool(p(3)))
         Finally
             Me.Cursor = Cursors.Default
             ComposeDocument()

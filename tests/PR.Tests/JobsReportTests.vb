@@ -98,4 +98,33 @@ Public Class JobsReportTests
         Assert.Matches("\| 101 \| Lee\S*Ann\S* \| 1000\.00 \| 0 \|", report)
     End Sub
 
+    <Fact>
+    Public Sub NewEmployees_PrintsTheStatesEmployeesHiredInTheDates()
+        co.AddEmployee("101", "Lee", "PA", 25D, 40)
+        Dim before = Environment.CurrentDirectory
+        Environment.CurrentDirectory = co.Folder
+        Try
+            ' The builder saves its PDF beside the program (here, where it runs) and hands it to the system's PDF reader, which this machine has not.
+            Dim report = Company.ReportText(Sub(f)
+                                                If TypeOf f Is PR_NewEmployeeReport AndAlso f.Tag Is Nothing Then
+                                                    f.Tag = "chosen"
+                                                    Dim ne = DirectCast(f, PR_NewEmployeeReport)
+                                                    ne.c1DateEdit1.Text = "01/01/2026"
+                                                    ne.C1DateEdit2.Text = "01/31/2026"
+                                                    Company.Later(f, ne.ActOk)
+                                                ElseIf Company.Describe(f).Contains("Unable to create the document") OrElse TypeOf f Is PR_NewEmployeeReport Then
+                                                    f.Close()
+                                                End If
+                                            End Sub, Sub() co.Press("RibbonButton30"))
+            Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout ELVABEX_Current_State_NEW_Employees_Report.pdf -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim text = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.Contains("NEW Employees Report", text)
+            Assert.Contains("No. Employees Hired: 1", text)
+            Assert.Matches("Ann\s+Lee\s+123-456789\s+01/05/2026", text)
+        Finally
+            Environment.CurrentDirectory = before
+        End Try
+    End Sub
+
 End Class
