@@ -44,8 +44,8 @@ Module Module_Start
 
     ''' <summary>
     ''' The company the main window opens, made ready as the jobs find it: its database, the
-    ''' payroll's default descriptions, the company's folder for the files the printing writes and
-    ''' its payroll options file.
+    ''' payroll's default descriptions, the company's folder for the files the printing writes, its
+    ''' payroll options file and its employee template.
     ''' </summary>
     Friend Sub PrepareCompany(ByVal frm As MainFormPR)
         CreateCompanyDatabase(frm.m_strConnectionString)
@@ -56,6 +56,9 @@ Module Module_Start
             ' reads and saves them.
             Dim strConfig As String = frm.m_strDatabasePath & frm.m_strMyCompanyID & g_ConfigurationEXT
             If Not IO.File.Exists(strConfig) Then IO.File.WriteAllText(strConfig, My.Resources.PR_Configs)
+            ' The company's employee template, empty, as the template screen reads and saves it.
+            Dim strTemplate As String = frm.m_strDatabasePath & frm.m_strMyCompanyID & "\" & MainForm.SummaryTemplateConfigFile & ".xml"
+            If Not IO.File.Exists(strTemplate) Then IO.File.Copy(My.Application.Info.DirectoryPath & "\" & MainForm.SummaryTemplateConfigFile & ".xml", strTemplate)
         End If
     End Sub
 

@@ -9,6 +9,7 @@ Partial Class PR_Employee_Template
     Private Sub InitializeComponent()
         Me.ActCancel = New C1.Win.C1Input.C1Button()
         Me.ActOk = New C1.Win.C1Input.C1Button()
+        Me.C1DockingTab1 = New C1.Win.C1Command.C1DockingTab()
         Me.C1FlexGrid1 = New C1.Win.C1FlexGrid.C1FlexGrid()
         Me.C1FlexGrid2 = New C1.Win.C1FlexGrid.C1FlexGrid()
         Me.C1FlexGrid4 = New C1.Win.C1FlexGrid.C1FlexGrid()
@@ -39,6 +40,7 @@ Partial Class PR_Employee_Template
         Me.ComboBox11 = New ComboBox()
         Me.ComboBox15 = New ComboBox()
         Me.ComboBox16 = New ComboBox()
+        Me.cmbBoxNumber = New ComboBox()
         Me.Label11 = New Label()
         Me.Label12 = New Label()
         Me.Label22 = New Label()
@@ -46,6 +48,7 @@ Partial Class PR_Employee_Template
         Me.Label38 = New Label()
         Me.Label39 = New Label()
         Me.Label40 = New Label()
+        Me.MaskedTextBox2 = New MaskedTextBox()
         Me.RadioButton1 = New RadioButton()
         Me.RadioButton2 = New RadioButton()
         Me.TextBox7 = New TextBox()
@@ -213,6 +216,15 @@ Partial Class PR_Employee_Template
         Me.TextBox13.Name = "TextBox13"
         Me.TextBox13.SetBounds(170, 1302, 150, 22)
         Me.pnlFields.Controls.Add(Me.TextBox13)
+        Me.cmbBoxNumber.Name = "cmbBoxNumber"
+        Me.cmbBoxNumber.SetBounds(330, 1302, 150, 22)
+        Me.pnlFields.Controls.Add(Me.cmbBoxNumber)
+        Me.MaskedTextBox2.Name = "MaskedTextBox2"
+        Me.MaskedTextBox2.SetBounds(490, 1302, 150, 22)
+        Me.pnlFields.Controls.Add(Me.MaskedTextBox2)
+        Me.C1DockingTab1.Name = "C1DockingTab1"
+        Me.C1DockingTab1.SetBounds(10, 1330, 640, 22)
+        Me.pnlFields.Controls.Add(Me.C1DockingTab1)
         Me.pnlButtons.Dock = DockStyle.Bottom
         Me.pnlButtons.FlowDirection = FlowDirection.RightToLeft
         Me.pnlButtons.Height = 40

@@ -49,7 +49,7 @@ Partial Class PR_Employee_Template
         Close()
     End Sub
 
-    Private Sub PR_Employee_Template_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PR_Employee_Template_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         VisualStyle = g_ProgramVisualStyle
         Call GetListEmploeeType(ComboBox2, False)
         Call GetStateList(ComboBox1)

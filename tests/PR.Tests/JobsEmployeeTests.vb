@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports WindowsApplication_PR
 
-''' <summary>The employee job of the main window: add, edit and delete through the employee list.</summary>
+''' <summary>The employee jobs of the main window: add, edit and delete through the employee list, and the employee template.</summary>
 <Collection("PR")>
 Public Class JobsEmployeeTests
     Implements IDisposable
@@ -102,5 +102,25 @@ Public Class JobsEmployeeTests
             Assert.Empty(db.PR_EmployeePayDefault)
             Assert.Empty(db.PR_DirectDepositInfo)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeTemplate_Ok_WritesTheTypedFieldsIntoTheCompanysTemplate()
+        Company.Answering(Sub(f)
+                              If TypeOf f Is PR_Employee_Template AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim tmp = DirectCast(f, PR_Employee_Template)
+                                  tmp.TextBox7.Text = "E500"
+                                  tmp.ComboBox3.SelectedIndex = 1
+                                  tmp.CheckBox22.Checked = True
+                                  Company.Later(f, tmp.ActOk)
+                              ElseIf TypeOf f Is PR_Employee_Template Then
+                                  f.Close()
+                              End If
+                          End Sub, Sub() co.Press("RibbonButton48"))
+        Dim template = XDocument.Load(IO.Path.Combine(co.Folder, "CO1", MainForm.SummaryTemplateConfigFile & ".xml")).Descendants("Employee").Single
+        Assert.Equal("E500", template.Element("B").Value)
+        Assert.Equal("1", template.Element("F").Value)
+        Assert.Equal("True", template.Element("I").Value)
     End Sub
 End Class
