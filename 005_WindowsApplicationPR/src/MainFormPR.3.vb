@@ -263,12 +263,8 @@ Partial Public NotInheritable Class MainFormPR
     End Sub
 
     Private Sub OpenForm_943_20()
-        Cursor.Current = Cursors.WaitCursor
-        Dim myForm As New PR_943_21
-        g_Year = CInt(RibbonNumericBox5.Text)
-        g_Quarter = CInt(RibbonNumericBox6.Text)
-        If myForm.ShowDialog() = DialogResult.OK Then
-        End If
+        ' The 2020 return has no form of its own: the 2021 one serves it.
+        Call OpenForm_943_21()
     End Sub
 
     Private Sub OpenForm_943_21()
@@ -319,12 +315,8 @@ Partial Public NotInheritable Class MainFormPR
     End Sub
 
     Private Sub OpenForm_944_20()
-        Cursor.Current = Cursors.WaitCursor
-        Dim myForm As New PR_944_21
-        g_Year = CInt(RibbonNumericBox5.Text)
-        g_Quarter = CInt(RibbonNumericBox6.Text)
-        If myForm.ShowDialog() = DialogResult.OK Then
-        End If
+        ' The 2020 return has no form of its own: the 2021 one serves it.
+        Call OpenForm_944_21()
     End Sub
 
     Private Sub OpenForm_944_21()
