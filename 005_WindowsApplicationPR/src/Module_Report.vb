@@ -272,4 +272,276 @@ Partial Module Module_Report
     End Sub
 
 
+#Region "Reports the viewer lays out from the checks (401K, Simple IRA, tips credit, summary, earnings)"
+
+    ''' <summary>
+    ''' The wage checks of the dates (check type 2) as their pay lines hold them; the pay lines
+    ''' (PayType True) and pre-tax deduction lines (PayType False) of each check, with its employee.
+    ''' </summary>
+    Private Function ReportPayLines(ByVal db As MyDatabaseContext, ByVal strDate1 As String, ByVal strDate2 As String) As List(Of PR_PayInformation)
+        Dim datFrom As Date = CDate(strDate1), datTo As Date = CDate(strDate2)
+        Return (From p In db.PR_PayInformation
+                Where p.Main_CheckRegister.CheckDate >= datFrom And p.Main_CheckRegister.CheckDate <= datTo And p.Main_CheckRegister.CheckType = CheckTypeEnum.Wages
+                Select p).ToList
+    End Function
+
+    ''' <summary>
+    ''' Whether the line belongs to the chosen employee (an empty choice or "All Employees" takes
+    ''' every one) and, unless void checks are asked for, to a check that is not void.
+    ''' </summary>
+    Private Function ReportLineChosen(ByVal p As PR_PayInformation, ByVal strEmployee As String, Optional ByVal blnIncludeVoid As Boolean = False) As Boolean
+        strEmployee = strEmployee.Trim
+        If Not blnIncludeVoid AndAlso p.Main_CheckRegister.CheckVoid.GetValueOrDefault Then Return False
+        If strEmployee.Length = 0 OrElse strEmployee = "All Employees" Then Return True
+        Return p.Main_CheckRegister.PR_EmployeeInfo.EmpID = strEmployee
+    End Function
+
+    ''' <summary>Whether the pay line is of the chosen state, by its name or code; no state takes every line.</summary>
+    Private Function ReportLineOfState(ByVal p As PR_PayInformation, ByVal strState As String) As Boolean
+        If strState.Trim.Length = 0 Then Return True
+        Return p.StateCode = strState.ToUpper Or p.StateCode = GetStateCode(strState)
+    End Function
+
+    ''' <summary>The employee's place in the sort order the screen chose from listSortOrder: 0 employee number, 1 name.</summary>
+    Private Function ReportSortKey(ByVal ee As PR_EmployeeInfo, ByVal strSortIndex As String) As String
+        If Val(strSortIndex) = 1 Then Return ee.LName & ", " & ee.FName & " " & ee.EmpID
+        Return ee.EmpID
+    End Function
+
+    Private Function ReportAmount(ByVal dec As Decimal) As String
+        Return FormatNumber(dec, 2)
+    End Function
+
+    ''' <summary>
+    ''' Adds the report's rows to the viewer's document as a table under its title: the caption
+    ''' row (bold, repeated at the top of each page), then the rows, the last one the totals.
+    ''' </summary>
+    Private Sub AddReportTable(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal arrCaptions As String(), ByVal rows As List(Of String()))
+        Dim rt As New C1.C1Preview.RenderTable
+        rt.CellStyle.Font = New Font("Consolas", 8)
+        For c As Integer = 0 To arrCaptions.Length - 1
+            rt.Cells(0, c).Text = arrCaptions(c)
+        Next
+        rt.Rows(0).Style.FontBold = True
+        rt.RowGroups(0, 1).PageHeader = True
+        For r As Integer = 0 To rows.Count - 1
+            For c As Integer = 0 To rows(r).Length - 1
+                rt.Cells(r + 1, c).Text = rows(r)(c) & ""
+            Next
+        Next
+        doc.Body.Children.Add(rt)
+        doc.Body.Children.Add(New C1.C1Preview.RenderEmpty("0.25"))
+    End Sub
+
+    ''' <summary>
+    ''' 401K report (index 71). Parameters, tab-separated: start, end, employee ID, department flag,
+    ''' tax ID flag. Each employee with 401(k) deferrals in the checks of the dates (the pre-tax
+    ''' deductions whose type is "401(k)" of listPreTaxType), with the gross wages of those checks;
+    ''' the flags add the employee's department and tax ID (SSN).
+    ''' </summary>
+    Friend Sub Print401KReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = (strParameters & vbTab & vbTab & vbTab & vbTab).Split(vbTab)
+        Dim blnDepartment As Boolean = Val(p(3)) = 1, blnTaxID As Boolean = Val(p(4)) = 1
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Dim cls As New WELSANOR.MainSecurityManager
+        Try
+            Dim lst401K = (From pt In db.PR_PreTaxDeduction Where pt.TaxType = 1 Select pt.IdDescription).ToList
+            Dim lines = ReportPayLines(db, p(0), p(1)).Where(Function(l) ReportLineChosen(l, p(2))).ToList
+            Dim captions As New List(Of String)({"Employee ID", "Employee Name"})
+            If blnDepartment Then captions.Add("Department")
+            If blnTaxID Then captions.Add("Tax ID")
+            captions.AddRange({"Gross Wages", "401(k) Deferral"})
+
+            Dim rows As New List(Of String())
+            Dim decTotalGross, decTotal401K As Decimal
+            For Each emp In lines.GroupBy(Function(l) l.Main_CheckRegister.IdEmployee).OrderBy(Function(g) g.First.Main_CheckRegister.PR_EmployeeInfo.LName & ", " & g.First.Main_CheckRegister.PR_EmployeeInfo.FName)
+                Dim dec401K As Decimal = emp.Where(Function(l) Not l.PayType.GetValueOrDefault And lst401K.Contains(l.IdDescription)).Sum(Function(l) Math.Abs(l.TotalAmount.GetValueOrDefault))
+                If dec401K = 0 Then Continue For
+                Dim decGross As Decimal = emp.Where(Function(l) l.PayType.GetValueOrDefault).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                Dim ee As PR_EmployeeInfo = emp.First.Main_CheckRegister.PR_EmployeeInfo
+                Dim row As New List(Of String)({ee.EmpID, ee.LName & ", " & ee.FName})
+                If blnDepartment Then row.Add((From d In db.Main_Departments Where d.Id = ee.DeptID Select d.DepartmentName).FirstOrDefault & "")
+                If blnTaxID Then row.Add(cls.StringDecrypt(ee.SSN, g_MSGText) & "")
+                row.AddRange({ReportAmount(decGross), ReportAmount(dec401K)})
+                rows.Add(row.ToArray)
+                decTotalGross += decGross
+                decTotal401K += dec401K
+            Next
+            Dim total As New List(Of String)({"Total", rows.Count & " Employees"})
+            If blnDepartment Then total.Add("")
+            If blnTaxID Then total.Add("")
+            total.AddRange({ReportAmount(decTotalGross), ReportAmount(decTotal401K)})
+            rows.Add(total.ToArray)
+            AddReportTable(doc, captions.ToArray, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Simple IRA report (index 72). Parameters, tab-separated: start, end, employee ID, void
+    ''' flag, pay-date flag, sort index ending in "|". One row a check with SIMPLE IRA salary
+    ''' deferrals (the pre-tax deductions reported in W-2 box 12 with code "S"), with its period or,
+    ''' with the flag, its pay date; void checks only with their flag.
+    ''' </summary>
+    Friend Sub PrintSimpleIRAReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = (strParameters & vbTab & vbTab & vbTab & vbTab & vbTab).Split(vbTab)
+        Dim blnIncludeVoid As Boolean = Val(p(3)) = 1, blnPayDate As Boolean = Val(p(4)) = 1
+        Dim strSort As String = p(5).Replace("|", "")
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim lstSimpleIRA = (From pt In db.PR_PreTaxDeduction Where pt.W2Field1 = "S" Select pt.IdDescription).ToList
+            Dim lines = ReportPayLines(db, p(0), p(1)).Where(Function(l) ReportLineChosen(l, p(2), blnIncludeVoid)).ToList
+            Dim rows As New List(Of String())
+            Dim decTotalGross, decTotalIRA As Decimal
+            For Each chk In lines.GroupBy(Function(l) l.Main_CheckRegister.Id).OrderBy(Function(g) ReportSortKey(g.First.Main_CheckRegister.PR_EmployeeInfo, strSort)).ThenBy(Function(g) g.First.Main_CheckRegister.CheckDate)
+                Dim decIRA As Decimal = chk.Where(Function(l) Not l.PayType.GetValueOrDefault And lstSimpleIRA.Contains(l.IdDescription)).Sum(Function(l) Math.Abs(l.TotalAmount.GetValueOrDefault))
+                If decIRA = 0 Then Continue For
+                Dim decGross As Decimal = chk.Where(Function(l) l.PayType.GetValueOrDefault).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                Dim c As Main_CheckRegister = chk.First.Main_CheckRegister
+                Dim strDate As String
+                If blnPayDate Then
+                    strDate = CDate(c.CheckDate).ToShortDateString
+                Else
+                    strDate = CDate(c.PrBeginPeriodDate).ToShortDateString & " - " & CDate(c.PrEndPeriodDate).ToShortDateString
+                End If
+                rows.Add({c.PR_EmployeeInfo.EmpID, c.PR_EmployeeInfo.LName & ", " & c.PR_EmployeeInfo.FName, strDate,
+                          c.CheckNumber & If(c.CheckVoid.GetValueOrDefault, " VOID", ""), ReportAmount(decGross), ReportAmount(decIRA)})
+                decTotalGross += decGross
+                decTotalIRA += decIRA
+            Next
+            rows.Add({"Total", rows.Count & " Checks", "", "", ReportAmount(decTotalGross), ReportAmount(decTotalIRA)})
+            AddReportTable(doc, {"Employee ID", "Employee Name", If(blnPayDate, "Pay Date", "Period"), "Check No.", "Gross Wages", "SIMPLE IRA"}, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
+    ' The federal minimum wage the employer's credit for social security and Medicare taxes on
+    ' tips counts from: only the tips above what brings the pay to it earn the credit.
+    Private Const m_decTipsCreditMinimumWage As Decimal = 5.15D
+
+    ''' <summary>
+    ''' Tips credit report (index 74). Parameters, "|"-separated: start, end, employee ID, state,
+    ''' sort index, file location. For each employee paid tips (the cash and charge tips pay types)
+    ''' in the checks of the dates and state: hours, wages, tips, the tips above the minimum wage
+    ''' and the credit, the employer's social security and Medicare rates of the year on those tips.
+    ''' </summary>
+    Friend Sub PrintTipsCreditReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = (strParameters & "|||||").Split("|"c)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim strYear As String = CDate(p(0)).Year.ToString
+            Dim decRate As Decimal = GetEmployerSocialSecurityTaxRate(strYear) + GetEmployerMedicareTaxRate(strYear)
+            Dim lines = ReportPayLines(db, p(0), p(1)).Where(Function(l) l.PayType.GetValueOrDefault AndAlso ReportLineChosen(l, p(2)) AndAlso ReportLineOfState(l, p(3))).ToList
+            Dim isTips = Function(l As PR_PayInformation) l.IdDescription = PR_PayTypeDefault._Tips_Cash Or l.IdDescription = PR_PayTypeDefault._Tips_Charge
+            Dim rows As New List(Of String())
+            Dim decTotalTips, decTotalCreditTips, decTotalCredit As Decimal
+            For Each emp In lines.GroupBy(Function(l) l.Main_CheckRegister.IdEmployee).OrderBy(Function(g) ReportSortKey(g.First.Main_CheckRegister.PR_EmployeeInfo, p(4)))
+                Dim decTips As Decimal = emp.Where(isTips).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                If decTips = 0 Then Continue For
+                Dim decWages As Decimal = emp.Where(Function(l) Not isTips(l)).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                Dim intMinutes As Integer = emp.Sum(Function(l) l.RegHours.GetValueOrDefault + l.OTHours.GetValueOrDefault + l.DTHours.GetValueOrDefault)
+                Dim decCreditTips As Decimal = decTips - Math.Max(0D, CDec(FormatNumber(intMinutes / 60 * m_decTipsCreditMinimumWage, 2)) - decWages)
+                If decCreditTips < 0 Then decCreditTips = 0
+                Dim decCredit As Decimal = CDec(FormatNumber(decCreditTips * decRate / 100, 2))
+                Dim ee As PR_EmployeeInfo = emp.First.Main_CheckRegister.PR_EmployeeInfo
+                rows.Add({ee.EmpID, ee.LName & ", " & ee.FName, ConvertMinutesToRateHours(intMinutes), ReportAmount(decWages), ReportAmount(decTips),
+                          ReportAmount(decCreditTips), ReportAmount(decCredit)})
+                decTotalTips += decTips
+                decTotalCreditTips += decCreditTips
+                decTotalCredit += decCredit
+            Next
+            rows.Add({"Total", rows.Count & " Employees", "", "", ReportAmount(decTotalTips), ReportAmount(decTotalCreditTips), ReportAmount(decTotalCredit)})
+            AddReportTable(doc, {"Employee ID", "Employee Name", "Hours", "Wages", "Tips", "Tips Above Minimum Wage", "Credit " & decRate & "%"}, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Summary report (index 75). Parameters, tab-separated: start, end, employee ID, sort index,
+    ''' then the six pre-tax deductions chosen (their description ids, empty where none). For each
+    ''' employee paid in the dates: checks, gross wages, each chosen pre-tax deduction, the taxes
+    ''' and deductions withheld and the net pay.
+    ''' </summary>
+    Friend Sub PrintSummaryReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = (strParameters & StrDup(10, vbTab)).Split(vbTab)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim lstPreTax As New List(Of Long)
+            Dim captions As New List(Of String)({"Employee ID", "Employee Name", "Checks", "Gross Wages"})
+            For i As Integer = 4 To 9
+                If Val(p(i)) <> 0 AndAlso Not lstPreTax.Contains(CLng(Val(p(i)))) Then
+                    Dim lngId As Long = CLng(Val(p(i)))
+                    lstPreTax.Add(lngId)
+                    captions.Add((From d In db.PR_Descriptions Where d.Id = lngId Select d.Description).FirstOrDefault & "")
+                End If
+            Next
+            captions.AddRange({"Taxes And Deductions", "Net Pay"})
+
+            Dim lines = ReportPayLines(db, p(0), p(1)).Where(Function(l) ReportLineChosen(l, p(2))).ToList
+            Dim rows As New List(Of String())
+            Dim decTotals(captions.Count - 1) As Decimal
+            For Each emp In lines.GroupBy(Function(l) l.Main_CheckRegister.IdEmployee).OrderBy(Function(g) ReportSortKey(g.First.Main_CheckRegister.PR_EmployeeInfo, p(3)))
+                Dim checks = emp.Select(Function(l) l.Main_CheckRegister).Distinct.ToList
+                Dim amounts As New List(Of Decimal)({checks.Count, emp.Where(Function(l) l.PayType.GetValueOrDefault).Sum(Function(l) l.TotalAmount.GetValueOrDefault)})
+                For Each lngId In lstPreTax
+                    amounts.Add(emp.Where(Function(l) Not l.PayType.GetValueOrDefault And l.IdDescription = lngId).Sum(Function(l) Math.Abs(l.TotalAmount.GetValueOrDefault)))
+                Next
+                amounts.Add(checks.Sum(Function(c) c.PR_DeductionInformation.Sum(Function(d) d.Amount.GetValueOrDefault)))
+                amounts.Add(checks.Sum(Function(c) c.CheckTotalAmount.GetValueOrDefault))
+                Dim ee As PR_EmployeeInfo = emp.First.Main_CheckRegister.PR_EmployeeInfo
+                Dim row As New List(Of String)({ee.EmpID, ee.LName & ", " & ee.FName, amounts(0).ToString})
+                row.AddRange(amounts.Skip(1).Select(AddressOf ReportAmount))
+                rows.Add(row.ToArray)
+                For i As Integer = 0 To amounts.Count - 1
+                    decTotals(i + 2) += amounts(i)
+                Next
+            Next
+            Dim total As New List(Of String)({"Total", rows.Count & " Employees", decTotals(2).ToString})
+            total.AddRange(decTotals.Skip(3).Select(AddressOf ReportAmount))
+            rows.Add(total.ToArray)
+            AddReportTable(doc, captions.ToArray, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Employee earnings report (index 86). Parameters, comma-separated: "start - end", employee
+    ''' ID, state, sort index, action code. For each employee paid in the dates and state, one row
+    ''' a pay type with its hours and amount, then the employee's total; the report's total last.
+    ''' </summary>
+    Friend Sub PrintEarningsReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = (strParameters & ",,,,").Split(","c)
+        Dim arrDates() As String = Split(p(0), " - ")
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim lines = ReportPayLines(db, arrDates(0), arrDates(1)).Where(Function(l) l.PayType.GetValueOrDefault AndAlso ReportLineChosen(l, p(1)) AndAlso ReportLineOfState(l, p(2))).ToList
+            Dim rows As New List(Of String())
+            Dim intTotalMinutes As Integer, decTotal As Decimal
+            For Each emp In lines.GroupBy(Function(l) l.Main_CheckRegister.IdEmployee).OrderBy(Function(g) ReportSortKey(g.First.Main_CheckRegister.PR_EmployeeInfo, p(3)))
+                Dim ee As PR_EmployeeInfo = emp.First.Main_CheckRegister.PR_EmployeeInfo
+                For Each payType In emp.GroupBy(Function(l) l.IdDescription).OrderBy(Function(g) g.Key)
+                    Dim intMinutes As Integer = payType.Sum(Function(l) l.RegHours.GetValueOrDefault + l.OTHours.GetValueOrDefault + l.DTHours.GetValueOrDefault)
+                    rows.Add({ee.EmpID, ee.LName & ", " & ee.FName, payType.First.PR_Descriptions.Description & "",
+                              ConvertMinutesToRateHours(intMinutes), ReportAmount(payType.Sum(Function(l) l.TotalAmount.GetValueOrDefault))})
+                Next
+                Dim intEmpMinutes As Integer = emp.Sum(Function(l) l.RegHours.GetValueOrDefault + l.OTHours.GetValueOrDefault + l.DTHours.GetValueOrDefault)
+                Dim decEmp As Decimal = emp.Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                rows.Add({"", "", "Employee Total", ConvertMinutesToRateHours(intEmpMinutes), ReportAmount(decEmp)})
+                intTotalMinutes += intEmpMinutes
+                decTotal += decEmp
+            Next
+            rows.Add({"Total", "", "", ConvertMinutesToRateHours(intTotalMinutes), ReportAmount(decTotal)})
+            AddReportTable(doc, {"Employee ID", "Employee Name", "Pay Type", "Hours", "Amount"}, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
+#End Region
+
+
 End Module
