@@ -445,4 +445,87 @@ Module Module_TimeCard
     End Sub
 
 #End Region
+
+#Region "Time card report"
+    ''' <summary>
+    ''' The time card report that PR_TimecardReport opens: index 87 the summary (parameters
+    ''' "from,to"), 88 the details (parameters "from,to,ALL" or "from,to," and the employee's id).
+    ''' The summary totals each employee's regular, overtime and double time hours of the dates; the
+    ''' details list each day of the cards as the screen's list shows them. The totals close both.
+    ''' </summary>
+    Friend Sub PrintTimeCardReport(ByRef doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String, ByVal blnDetail As Boolean)
+        Dim arrParameters As String() = strParameters.Split(","c)
+        Dim datFirstDay As Date = CDate(arrParameters(0))
+        Dim datLastDay As Date = CDate(arrParameters(1))
+        Dim intTotalRegHrs As Integer = 0
+        Dim intTotalOTHrs As Integer = 0
+        Dim intTotalDTHrs As Integer = 0
+        Dim rt As New C1.C1Preview.RenderTable
+        Dim intRow As Integer = 0
+        Dim arrCaptions As String()
+
+        If blnDetail Then
+            Dim lnEmployeeID As Long = 0
+            If arrParameters.Length > 2 AndAlso IsNumeric(arrParameters(2)) Then lnEmployeeID = CLng(arrParameters(2))
+            Dim fg As New C1.Win.C1FlexGrid.C1FlexGrid
+            fg.Cols.Count = 15
+            GetTimeCardInfomation(fg, datFirstDay, datLastDay, intTotalRegHrs, intTotalOTHrs, intTotalDTHrs, lnEmployeeID)
+            arrCaptions = {"Employee ID", "Employee Name", "Date", "Day", "In", "Out", "In", "Out", "Break", "Regular", "Overtime", "Double Time"}
+            For r As Integer = 1 To fg.Rows.Count - 1
+                intRow = r
+                rt.Cells(intRow, 0).Text = fg(r, 2) & ""
+                rt.Cells(intRow, 1).Text = fg(r, 3) & ""
+                rt.Cells(intRow, 2).Text = CDate(fg(r, 4)).ToShortDateString
+                ' The list keeps the day as its DayOfWeek number, Sunday 0.
+                rt.Cells(intRow, 3).Text = WeekdayName(CInt(fg(r, 5)) + 1, True, FirstDayOfWeek.Sunday)
+                For c As Integer = 6 To 13
+                    rt.Cells(intRow, c - 2).Text = fg(r, c) & ""
+                Next
+            Next
+        Else
+            arrCaptions = {"Employee ID", "Employee Name", "Regular", "Overtime", "Double Time"}
+            Using objData As New MyDatabaseContext(g_strConnectionString)
+                objData.ObjectTrackingEnabled = False
+                ' Each employee with a card day in the dates, once.
+                Dim result = (From tc In objData.PR_TimeCard
+                              Join td In objData.PR_TimeCardDetails On tc.Id Equals td.PostID
+                              Where td.DateTimeCard >= datFirstDay.Date And td.DateTimeCard <= datLastDay.Date
+                              Select tc.EmployeeID).Distinct.ToList
+                Dim employees = objData.PR_EmployeeInfo.ToList.Where(Function(e) result.Contains(e.Id)).OrderBy(Function(e) e.EmpID)
+                For Each objEmployee In employees
+                    Dim intRegHours As Integer = 0
+                    Dim intOTHours As Integer = 0
+                    Dim intDTHours As Integer = 0
+                    GetTimeCardHours(datFirstDay, datLastDay, objEmployee.Id, intRegHours, intOTHours, intDTHours)
+                    intRow += 1
+                    rt.Cells(intRow, 0).Text = objEmployee.EmpID
+                    rt.Cells(intRow, 1).Text = objEmployee.LName & ", " & objEmployee.FName
+                    rt.Cells(intRow, 2).Text = ConvertMinutesToHours(intRegHours)
+                    rt.Cells(intRow, 3).Text = ConvertMinutesToHours(intOTHours)
+                    rt.Cells(intRow, 4).Text = ConvertMinutesToHours(intDTHours)
+                    intTotalRegHrs += intRegHours
+                    intTotalOTHrs += intOTHours
+                    intTotalDTHrs += intDTHours
+                Next
+            End Using
+        End If
+
+        For c As Integer = 0 To arrCaptions.Length - 1
+            rt.Cells(0, c).Text = arrCaptions(c)
+        Next
+        rt.Rows(0).Style.FontBold = True
+        rt.RowGroups(0, 1).PageHeader = True
+        ' The totals sit under the hours columns, the last three.
+        intRow += 1
+        rt.Cells(intRow, 0).Text = "Total"
+        rt.Cells(intRow, arrCaptions.Length - 3).Text = ConvertMinutesToHours(intTotalRegHrs)
+        rt.Cells(intRow, arrCaptions.Length - 2).Text = ConvertMinutesToHours(intTotalOTHrs)
+        rt.Cells(intRow, arrCaptions.Length - 1).Text = ConvertMinutesToHours(intTotalDTHrs)
+        rt.Rows(intRow).Style.FontBold = True
+        rt.CellStyle.Font = New Font("Consolas", 8)
+
+        doc.Body.Children.Add(New C1.C1Preview.RenderText(If(blnDetail, "Time Card Information - Details", "Time Card Information - Summaries")))
+        doc.Body.Children.Add(rt)
+    End Sub
+#End Region
 End Module
