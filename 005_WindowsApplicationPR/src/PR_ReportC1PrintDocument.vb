@@ -26,6 +26,16 @@ Partial Friend Class PR_ReportC1PrintDocument
             ' to a PDF of their own: 10 new employees (from|to|state|date of birth).
             Dim p() As String = (g_strReportParameters & "").Split("|"c)
             If g_ReportIndex = 10 Then PrintNewEmployeeReport(New C1.C1Pdf.C1PdfDocument, p(0), p(1), p(2), CBool(p(3)))
+            ' 71 401K, 72 Simple IRA, 74 tips credit, 75 summary and 86 earnings add their table to this document.
+            If g_ReportIndex = 71 Then Print401KReport(C1PrintDocument1, g_strReportParameters & "")
+            If g_ReportIndex = 72 Then PrintSimpleIRAReport(C1PrintDocument1, g_strReportParameters & "")
+            If g_ReportIndex = 74 Then PrintTipsCreditReport(C1PrintDocument1, g_strReportParameters & "")
+            If g_ReportIndex = 75 Then PrintSummaryReport(C1PrintDocument1, g_strReportParameters & "")
+            If g_ReportIndex = 86 Then PrintEarningsReport(C1PrintDocument1, g_strReportParameters & "")
+            ' These add their tables to this document: 87/88 time cards, 85 labor contractors, 116 vacation and sick.
+            If g_ReportIndex = 87 OrElse g_ReportIndex = 88 Then PrintTimeCardReport(C1PrintDocument1, g_strReportParameters & "", g_ReportIndex = 88)
+            If g_ReportIndex = 85 Then PrintLaborContractorsReport(C1PrintDocument1, g_strReportParameters & "")
+            If g_ReportIndex = enumReportDescriptions.VacationSickReport Then PrintVacationAndSickReport(C1PrintDocument1, g_strReportParameters & "")
         Finally
             Me.Cursor = Cursors.Default
             ComposeDocument()
