@@ -222,4 +222,99 @@ Partial Module Module_Report
 
     End Sub
 
+    ''' <summary>
+    ''' Miscellaneous deductions report (index 76). Parameters, comma-separated: start, end, employee
+    ''' ID ("0" for all), sort index, the six deductions chosen (their description ids, "0" where
+    ''' none), then the check state of "Display deduction description". For each employee, the
+    ''' chosen miscellaneous deductions withheld on the wage checks of the dates, one column a
+    ''' deduction (headed by its number in the deduction list, or with the check by its
+    ''' description), and their total; with none chosen, every miscellaneous deduction.
+    ''' </summary>
+    Friend Sub PrintMiscDeductionReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = (strParameters & StrDup(11, ",")).Split(","c)
+        Dim strEmployee As String = If(p(2).Trim = "0", "", p(2).Trim)
+        Dim blnDescription As Boolean = Val(p(10)) = 1
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim datFrom As Date = CDate(p(0)), datTo As Date = CDate(p(1))
+            Dim lstMisc = (From m In db.PR_MiscDeduction Order By m.Id Select m.IdDescription).ToList
+            Dim lstChosen As New List(Of Long?)
+            For i As Integer = 4 To 9
+                If Val(p(i)) <> 0 AndAlso Not lstChosen.Contains(CLng(Val(p(i)))) Then lstChosen.Add(CLng(Val(p(i))))
+            Next
+            If lstChosen.Count = 0 Then lstChosen = lstMisc.Distinct.ToList
+
+            Dim captions As New List(Of String)({"Employee ID", "Employee Name"})
+            For Each lngId In lstChosen
+                If blnDescription Then
+                    captions.Add((From d In db.PR_Descriptions Where d.Id = lngId.Value Select d.Description).FirstOrDefault & "")
+                Else
+                    captions.Add("Deduction " & (lstMisc.IndexOf(lngId) + 1))
+                End If
+            Next
+            captions.Add("Total")
+
+            Dim lines = (From d In db.PR_DeductionInformation
+                         Where d.Main_CheckRegister.CheckDate >= datFrom And d.Main_CheckRegister.CheckDate <= datTo And d.Main_CheckRegister.CheckType = CheckTypeEnum.Wages
+                         Select d).ToList.Where(Function(d) Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault AndAlso lstChosen.Contains(d.IdDescription) AndAlso
+                                                    (strEmployee.Length = 0 OrElse d.Main_CheckRegister.PR_EmployeeInfo.EmpID = strEmployee)).ToList
+            Dim rows As New List(Of String())
+            Dim decTotals(lstChosen.Count) As Decimal
+            For Each emp In lines.GroupBy(Function(d) d.Main_CheckRegister.IdEmployee).OrderBy(Function(g) ReportSortKey(g.First.Main_CheckRegister.PR_EmployeeInfo, p(3)))
+                Dim ee As PR_EmployeeInfo = emp.First.Main_CheckRegister.PR_EmployeeInfo
+                Dim row As New List(Of String)({ee.EmpID, ee.LName & ", " & ee.FName})
+                For i As Integer = 0 To lstChosen.Count - 1
+                    Dim lngId As Long? = lstChosen(i)
+                    Dim decAmount As Decimal = emp.Where(Function(d) d.IdDescription = lngId).Sum(Function(d) d.Amount.GetValueOrDefault)
+                    row.Add(ReportAmount(decAmount))
+                    decTotals(i) += decAmount
+                    decTotals(lstChosen.Count) += decAmount
+                Next
+                row.Add(ReportAmount(emp.Sum(Function(d) d.Amount.GetValueOrDefault)))
+                rows.Add(row.ToArray)
+            Next
+            Dim total As New List(Of String)({"Total", rows.Count & " Employees"})
+            total.AddRange(decTotals.Select(AddressOf ReportAmount))
+            rows.Add(total.ToArray)
+            AddReportTable(doc, captions.ToArray, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Quarterly subject SUI wages report (index 18), from the state tab's year, quarter and state.
+    ''' For each employee (not 1099) paid wages subject to the state's unemployment tax in the quarter
+    ''' (the pay lines of the state's SUI code whose pay type is subject to SUI): those subject
+    ''' wages, the excess over the state's SUI wage limit of the year and the taxable wages
+    ''' (GetStateTaxableWagesForSUI, the limit used up by the year's earlier wages); the total last.
+    ''' </summary>
+    Friend Sub PrintQuarterlySubjectSUIWagesReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal intYear As Integer, ByVal intQuarter As Integer, ByVal strState As String)
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim datFirst As New Date(intYear, 3 * intQuarter - 2, 1)
+            Dim datLast As Date = datFirst.AddMonths(3).AddDays(-1)
+            Dim decLimit As Decimal = GetStateSetupInfo(intYear, strState, PR_StateSetupType._SUILimit)
+            Dim lstSUI = (From t In db.PR_PayType Where t.SUI = True Select t.IdDescription).ToList
+            Dim lines = ReportPayLines(db, datFirst.ToShortDateString, datLast.ToShortDateString).Where(Function(l) ReportLineChosen(l, "") AndAlso
+                            l.Main_CheckRegister.PR_EmployeeInfo.EmpType.GetValueOrDefault <> PR_EmployeeType._1099 AndAlso
+                            IsSameState(l.SUICode, strState) AndAlso lstSUI.Contains(l.IdDescription)).ToList
+            Dim rows As New List(Of String())
+            Dim decTotalSubject, decTotalTaxable As Decimal
+            For Each emp In lines.GroupBy(Function(l) l.Main_CheckRegister.IdEmployee).OrderBy(Function(g) g.First.Main_CheckRegister.PR_EmployeeInfo.EmpID)
+                Dim ee As PR_EmployeeInfo = emp.First.Main_CheckRegister.PR_EmployeeInfo
+                Dim decSubject As Decimal = emp.Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                Dim decTaxable As Decimal = GetStateTaxableWagesForSUI(datFirst, datLast, strState, decLimit, ee.Id.ToString)
+                rows.Add({ee.EmpID, ee.LName & ", " & ee.FName, ReportAmount(decSubject), ReportAmount(decSubject - decTaxable), ReportAmount(decTaxable)})
+                decTotalSubject += decSubject
+                decTotalTaxable += decTaxable
+            Next
+            rows.Add({"Total", rows.Count & " Employees", ReportAmount(decTotalSubject), ReportAmount(decTotalSubject - decTotalTaxable), ReportAmount(decTotalTaxable)})
+            doc.Body.Children.Add(New C1.C1Preview.RenderText("Quarterly Subject SUI Wages - " & strState & " - Quarter " & intQuarter & ", " & intYear))
+            AddReportTable(doc, {"Employee ID", "Employee Name", "SUI Subject Wages", "Excess Wages", "SUI Taxable Wages"}, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
 End Module

@@ -56,7 +56,7 @@ Partial Class PR_MiscDeductionReport
         Me.C1FlexGrid6.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None
         Me.C1FlexGrid6.AutoResize = True
         Me.C1FlexGrid6.BackColor = System.Drawing.Color.Silver
-        Me.C1FlexGrid6.ColumnInfo = "0,0,0,0,0,105,Columns:"
+        Me.C1FlexGrid6.ColumnInfo = "3,1,0,0,0,105,Columns:"
         Me.C1FlexGrid6.ExtendLastCol = True
         Me.C1FlexGrid6.Font = New System.Drawing.Font("Arial Narrow", 9.0!)
         Me.C1FlexGrid6.Location = New System.Drawing.Point(152, 92)

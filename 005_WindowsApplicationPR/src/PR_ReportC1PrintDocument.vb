@@ -36,6 +36,9 @@ Partial Friend Class PR_ReportC1PrintDocument
             If g_ReportIndex = 87 OrElse g_ReportIndex = 88 Then PrintTimeCardReport(C1PrintDocument1, g_strReportParameters & "", g_ReportIndex = 88)
             If g_ReportIndex = 85 Then PrintLaborContractorsReport(C1PrintDocument1, g_strReportParameters & "")
             If g_ReportIndex = enumReportDescriptions.VacationSickReport Then PrintVacationAndSickReport(C1PrintDocument1, g_strReportParameters & "")
+            ' 76 miscellaneous deductions (the screen's parameters); 18 quarterly subject SUI wages (the state tab's year, quarter and state).
+            If g_ReportIndex = 76 Then PrintMiscDeductionReport(C1PrintDocument1, g_strReportParameters & "")
+            If g_ReportIndex = 18 Then PrintQuarterlySubjectSUIWagesReport(C1PrintDocument1, g_Year, g_Quarter, g_strState)
         Finally
             Me.Cursor = Cursors.Default
             ComposeDocument()

@@ -11,6 +11,7 @@ Partial Class PR_W2Report
     Private Sub ActPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrintReport.Click
         Try
             Dim PrintDocument As New PR_ReportC1PrintDocument
+            PrintDocument.fgTemp1 = C1FlexGrid1
             g_ReportIndex = 68
             If PrintDocument.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             End If
