@@ -26,6 +26,7 @@ Partial Friend Class PR_ReportC1PrintDocument
             ' to a PDF of their own: 10 new employees (from|to|state|date of birth).
             Dim p() As String = (g_strReportParameters & "").Split("|"c)
             If g_ReportIndex = 10 Then PrintNewEmployeeReport(New C1.C1Pdf.C1PdfDocument, p(0), p(1), p(2), CBool(p(3)))
+            If g_ReportIndex = 8 OrElse g_ReportIndex = 96 Then PrintPayrollJournal(C1PrintDocument1, Split(g_strReportParameters & "", g_chrFS))
             ' 71 401K, 72 Simple IRA, 74 tips credit, 75 summary and 86 earnings add their table to this document.
             If g_ReportIndex = 71 Then Print401KReport(C1PrintDocument1, g_strReportParameters & "")
             If g_ReportIndex = 72 Then PrintSimpleIRAReport(C1PrintDocument1, g_strReportParameters & "")
