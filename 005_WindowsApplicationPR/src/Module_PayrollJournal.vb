@@ -262,13 +262,8 @@ Partial Module Module_PayrollJournal
         If blnStates Then captions.Add("State")
         If blnHours Then captions.Add("Hours")
         captions.AddRange({"Gross Wages", "Federal W/H", "Social Security", "Medicare", "State/Local Taxes", "Deductions", "Net Pay"})
-        Dim rt As New RenderTable
+        Dim rt As RenderTable = NewReportTable(captions)
         rt.CellStyle.Font = New Font("Consolas", 7)
-        For i As Integer = 0 To captions.Count - 1
-            rt.Cells(0, i).Text = captions(i)
-        Next
-        rt.Rows(0).Style.FontBold = True
-        rt.RowGroups(0, 1).PageHeader = True
 
         ' Totals: 0 hours (minutes), 1 gross, 2 federal withholding, 3 social security, 4 Medicare,
         ' 5 state and local taxes, 6 other deductions, 7 net.

@@ -232,7 +232,7 @@ Partial Module Module_Report
         Dim strContractor As String = arrParameters(2)
         Dim strState As String = arrParameters(4)
         Dim strStateCode As String = GetStateCode(strState)
-        Dim rt As New C1.C1Preview.RenderTable
+        Dim rt As C1.C1Preview.RenderTable = NewReportTable({"Contractor ID", "Name", "Business Name", "Federal ID", "Check Date", "Check No.", "Gross Pay", "Net Pay"})
         Dim intRow As Integer = 0
         Dim decGross As Decimal = 0, decNet As Decimal = 0
         Dim decTotalGross As Decimal = 0, decTotalNet As Decimal = 0
@@ -249,13 +249,6 @@ Partial Module Module_Report
             Else
                 checks = checks.OrderBy(Function(c) c.PR_EmployeeInfo.EmpID).ThenBy(Function(c) c.CheckDate)
             End If
-
-            Dim arrCaptions As String() = {"Contractor ID", "Name", "Business Name", "Federal ID", "Check Date", "Check No.", "Gross Pay", "Net Pay"}
-            For c As Integer = 0 To arrCaptions.Length - 1
-                rt.Cells(0, c).Text = arrCaptions(c)
-            Next
-            rt.Rows(0).Style.FontBold = True
-            rt.RowGroups(0, 1).PageHeader = True
 
             Dim lstChecks = checks.ToList
             For i As Integer = 0 To lstChecks.Count - 1
@@ -294,7 +287,6 @@ Partial Module Module_Report
         rt.Cells(intRow, 6).Text = FormatNumber(decTotalGross, 2)
         rt.Cells(intRow, 7).Text = FormatNumber(decTotalNet, 2)
         rt.Rows(intRow).Style.FontBold = True
-        rt.CellStyle.Font = New Font("Consolas", 8)
         doc.Body.Children.Add(New C1.C1Preview.RenderText("Labor Contractor's Report - " & strState))
         doc.Body.Children.Add(rt)
     End Sub
@@ -321,7 +313,6 @@ Partial Module Module_Report
         ' The pay descriptions of vacation pay and sick pay.
         Const lngVacationPay As Long = 2
         Const lngSickPay As Long = 3
-        Dim rt As New C1.C1Preview.RenderTable
         Dim intRow As Integer = 0
 
         Dim lstCaptions As New List(Of String)({"Employee ID", "Name"})
@@ -329,11 +320,7 @@ Partial Module Module_Report
         If blnDepartment Then lstCaptions.Add("Department")
         Dim intFirst As Integer = lstCaptions.Count
         lstCaptions.AddRange({"Vacation Earned", "Vacation Used", "Vacation Available", "Sick Earned", "Sick Used", "Sick Available"})
-        For c As Integer = 0 To lstCaptions.Count - 1
-            rt.Cells(0, c).Text = lstCaptions(c)
-        Next
-        rt.Rows(0).Style.FontBold = True
-        rt.RowGroups(0, 1).PageHeader = True
+        Dim rt As C1.C1Preview.RenderTable = NewReportTable(lstCaptions)
 
         Using db As New MyDatabaseContext(g_strConnectionString)
             Dim employees = db.PR_EmployeeInfo.ToList.Where(Function(e) strEmployee.Length = 0 OrElse e.EmpID = strEmployee)
@@ -387,7 +374,6 @@ Partial Module Module_Report
             Next
         End Using
 
-        rt.CellStyle.Font = New Font("Consolas", 8)
         doc.Body.Children.Add(New C1.C1Preview.RenderText("Vacation and Sick Report as of " & datReport.ToShortDateString & If(blnDetail, " - Detail", " - Summary")))
         doc.Body.Children.Add(rt)
     End Sub

@@ -313,17 +313,26 @@ Partial Module Module_Report
     End Function
 
     ''' <summary>
-    ''' Adds the report's rows to the viewer's document as a table under its title: the caption
-    ''' row (bold, repeated at the top of each page), then the rows, the last one the totals.
+    ''' A report table in the reports' font with its caption row, bold and repeated at the top of
+    ''' each page; the rows follow from row 1.
     ''' </summary>
-    Private Sub AddReportTable(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal arrCaptions As String(), ByVal rows As List(Of String()))
+    Friend Function NewReportTable(ByVal captions As IList(Of String)) As C1.C1Preview.RenderTable
         Dim rt As New C1.C1Preview.RenderTable
         rt.CellStyle.Font = New Font("Consolas", 8)
-        For c As Integer = 0 To arrCaptions.Length - 1
-            rt.Cells(0, c).Text = arrCaptions(c)
+        For c As Integer = 0 To captions.Count - 1
+            rt.Cells(0, c).Text = captions(c)
         Next
         rt.Rows(0).Style.FontBold = True
         rt.RowGroups(0, 1).PageHeader = True
+        Return rt
+    End Function
+
+    ''' <summary>
+    ''' Adds the report's rows to the viewer's document as a table under its title: the caption
+    ''' row, then the rows, the last one the totals.
+    ''' </summary>
+    Private Sub AddReportTable(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal arrCaptions As String(), ByVal rows As List(Of String()))
+        Dim rt As C1.C1Preview.RenderTable = NewReportTable(arrCaptions)
         For r As Integer = 0 To rows.Count - 1
             For c As Integer = 0 To rows(r).Length - 1
                 rt.Cells(r + 1, c).Text = rows(r)(c) & ""

@@ -460,7 +460,7 @@ Module Module_TimeCard
         Dim intTotalRegHrs As Integer = 0
         Dim intTotalOTHrs As Integer = 0
         Dim intTotalDTHrs As Integer = 0
-        Dim rt As New C1.C1Preview.RenderTable
+        Dim rt As C1.C1Preview.RenderTable
         Dim intRow As Integer = 0
         Dim arrCaptions As String()
 
@@ -471,6 +471,7 @@ Module Module_TimeCard
             fg.Cols.Count = 15
             GetTimeCardInfomation(fg, datFirstDay, datLastDay, intTotalRegHrs, intTotalOTHrs, intTotalDTHrs, lnEmployeeID)
             arrCaptions = {"Employee ID", "Employee Name", "Date", "Day", "In", "Out", "In", "Out", "Break", "Regular", "Overtime", "Double Time"}
+            rt = NewReportTable(arrCaptions)
             For r As Integer = 1 To fg.Rows.Count - 1
                 intRow = r
                 rt.Cells(intRow, 0).Text = fg(r, 2) & ""
@@ -484,6 +485,7 @@ Module Module_TimeCard
             Next
         Else
             arrCaptions = {"Employee ID", "Employee Name", "Regular", "Overtime", "Double Time"}
+            rt = NewReportTable(arrCaptions)
             Using objData As New MyDatabaseContext(g_strConnectionString)
                 objData.ObjectTrackingEnabled = False
                 ' Each employee with a card day in the dates, once.
@@ -510,11 +512,6 @@ Module Module_TimeCard
             End Using
         End If
 
-        For c As Integer = 0 To arrCaptions.Length - 1
-            rt.Cells(0, c).Text = arrCaptions(c)
-        Next
-        rt.Rows(0).Style.FontBold = True
-        rt.RowGroups(0, 1).PageHeader = True
         ' The totals sit under the hours columns, the last three.
         intRow += 1
         rt.Cells(intRow, 0).Text = "Total"
@@ -522,7 +519,6 @@ Module Module_TimeCard
         rt.Cells(intRow, arrCaptions.Length - 2).Text = ConvertMinutesToHours(intTotalOTHrs)
         rt.Cells(intRow, arrCaptions.Length - 1).Text = ConvertMinutesToHours(intTotalDTHrs)
         rt.Rows(intRow).Style.FontBold = True
-        rt.CellStyle.Font = New Font("Consolas", 8)
 
         doc.Body.Children.Add(New C1.C1Preview.RenderText(If(blnDetail, "Time Card Information - Details", "Time Card Information - Summaries")))
         doc.Body.Children.Add(rt)
