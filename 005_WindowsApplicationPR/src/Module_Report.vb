@@ -296,12 +296,6 @@ Partial Module Module_Report
         Return p.Main_CheckRegister.PR_EmployeeInfo.EmpID = strEmployee
     End Function
 
-    ''' <summary>Whether the pay line is of the chosen state, by its name or code; no state takes every line.</summary>
-    Private Function ReportLineOfState(ByVal p As PR_PayInformation, ByVal strState As String) As Boolean
-        If strState.Trim.Length = 0 Then Return True
-        Return p.StateCode = strState.ToUpper Or p.StateCode = GetStateCode(strState)
-    End Function
-
     ''' <summary>The employee's place in the sort order the screen chose from listSortOrder: 0 employee number, 1 name.</summary>
     Private Function ReportSortKey(ByVal ee As PR_EmployeeInfo, ByVal strSortIndex As String) As String
         If Val(strSortIndex) = 1 Then Return ee.LName & ", " & ee.FName & " " & ee.EmpID
@@ -442,7 +436,7 @@ Partial Module Module_Report
         Try
             Dim strYear As String = CDate(p(0)).Year.ToString
             Dim decRate As Decimal = GetEmployerSocialSecurityTaxRate(strYear) + GetEmployerMedicareTaxRate(strYear)
-            Dim lines = ReportPayLines(db, p(0), p(1)).Where(Function(l) l.PayType.GetValueOrDefault AndAlso ReportLineChosen(l, p(2)) AndAlso ReportLineOfState(l, p(3))).ToList
+            Dim lines = ReportPayLines(db, p(0), p(1)).Where(Function(l) l.PayType.GetValueOrDefault AndAlso ReportLineChosen(l, p(2)) AndAlso IsSameState(l.StateCode, p(3).Trim)).ToList
             Dim isTips = Function(l As PR_PayInformation) l.IdDescription = PR_PayTypeDefault._Tips_Cash Or l.IdDescription = PR_PayTypeDefault._Tips_Charge
             Dim rows As New List(Of String())
             Dim decTotalTips, decTotalCreditTips, decTotalCredit As Decimal
@@ -527,7 +521,7 @@ Partial Module Module_Report
         Dim arrDates() As String = Split(p(0), " - ")
         Dim db As New MyDatabaseContext(g_strConnectionString)
         Try
-            Dim lines = ReportPayLines(db, arrDates(0), arrDates(1)).Where(Function(l) l.PayType.GetValueOrDefault AndAlso ReportLineChosen(l, p(1)) AndAlso ReportLineOfState(l, p(2))).ToList
+            Dim lines = ReportPayLines(db, arrDates(0), arrDates(1)).Where(Function(l) l.PayType.GetValueOrDefault AndAlso ReportLineChosen(l, p(1)) AndAlso IsSameState(l.StateCode, p(2).Trim)).ToList
             Dim rows As New List(Of String())
             Dim intTotalMinutes As Integer, decTotal As Decimal
             For Each emp In lines.GroupBy(Function(l) l.Main_CheckRegister.IdEmployee).OrderBy(Function(g) ReportSortKey(g.First.Main_CheckRegister.PR_EmployeeInfo, p(3)))
