@@ -260,11 +260,11 @@ namespace TorsaVan
             }
             else
             {
-                // Here TIN is written ahead of TINSubmitted. Only the "B" branch below adds a name
-                // group. Any other TIN type code gets TIN and TINSubmitted with no name.
+                // Here TIN is written ahead of TINSubmitted, then the person name of an SSN or the
+                // business name of an EIN, the types the recipient processor sets.
                 xmlWriter.WriteElementString("TIN", current1099Gen.DetailRecepientTIN);
                 xmlWriter.WriteElementString("TINSubmitted", current1099Gen.DetailRecepientTINSubmittedTypeCD);
-                if (current1099Gen.DetailRecepientTINSubmittedTypeCD == "I")
+                if (current1099Gen.DetailRecepientTINSubmittedTypeCD == "SSN")
                 {
                     xmlWriter.WriteStartElement("RecipientPersonNm");
                     xmlWriter.WriteElementString("PersonFirstNm", current1099Gen.DetailRecepientPersonFirstNm);
@@ -282,7 +282,7 @@ namespace TorsaVan
                     xmlWriter.WriteEndElement();
                     m_validComp.Add("DetailRecord:" + recordID + "; PersonFirstName " + current1099Gen.DetailRecepientPersonFirstNm + "; PersonLastName " + current1099Gen.DetailRecepientPersonLastNm);
                 }
-                else if (current1099Gen.DetailRecepientTINSubmittedTypeCD == "B")
+                else if (current1099Gen.DetailRecepientTINSubmittedTypeCD == "EIN")
                 {
                     xmlWriter.WriteStartElement("RecipientBusinessNameGrp");
                     xmlWriter.WriteElementString("BusinessNameLine1Txt", current1099Gen.DetailRecepientBusinessNameLineTxt1);

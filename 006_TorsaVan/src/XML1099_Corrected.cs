@@ -637,9 +637,8 @@ namespace TorsaVan
             if (sameRecipientInfo)
             {
                 xmlWriter.WriteElementString("PrevRecipientTIN", genData.DetailRecepientTIN);
-                // In this branch every type code other than INDIVIDUAL is written as a business
-                // name.
-                if (genData.DetailRecepientTINSubmittedTypeCD == "INDIVIDUAL")
+                // In this branch every type code other than SSN is written as a business name.
+                if (genData.DetailRecepientTINSubmittedTypeCD == "SSN")
                 {
                     xmlWriter.WriteStartElement("PersonNm");
                     xmlWriter.WriteElementString("PersonFirstNm", genData.DetailRecepientPersonFirstNm);
@@ -729,12 +728,13 @@ namespace TorsaVan
             }
             else
             {
-                // For every code other than INDIVIDUAL, the TIN and type code are written. A name
-                // and a summary line follow only for ORGANIZATION; any other code gets neither.
+                // For every code other than INDIVIDUAL, the TIN and type code are written. A person
+                // name follows for an SSN and a business name for an EIN, the types the recipient
+                // processor sets; any other code gets neither.
                 xmlWriter.WriteElementString("RecipientTIN", genericData.DetailRecepientTIN);
                 xmlWriter.WriteElementString("RecipientTINSubmittedTypeCd", genericData.DetailRecepientTINSubmittedTypeCD);
 
-                if (genericData.DetailRecepientTINSubmittedTypeCD == "INDIVIDUAL")
+                if (genericData.DetailRecepientTINSubmittedTypeCD == "SSN")
                 {
                     xmlWriter.WriteStartElement("PersonNm");
                     xmlWriter.WriteElementString("PersonFirstNm", genericData.DetailRecepientPersonFirstNm);
@@ -749,7 +749,7 @@ namespace TorsaVan
                     m_validComp.Add("Recipient Name:" + " " + genericData.DetailRecepientPersonFirstNm + " " + genericData.DetailRecepientPersonLastNm);
                     m_validComp.Add("--------------------------");
                 }
-                else if (genericData.DetailRecepientTINSubmittedTypeCD == "ORGANIZATION")
+                else if (genericData.DetailRecepientTINSubmittedTypeCD == "EIN")
                 {
                     xmlWriter.WriteStartElement("BusinessName");
                     xmlWriter.WriteElementString("BusinessNameLine1Txt", genericData.DetailRecepientBusinessNameLineTxt1);

@@ -1410,7 +1410,7 @@ namespace TorsaVan
         {
             if (dataGridView1.RowCount > 0)
             {
-                foreach (DataGridViewRow row in dataGridView1.Rows)
+                foreach (DataGridViewRow row in dataGridView1.SelectedRows)
                 {
                     if (row.Selected == true)
                     {

@@ -9,7 +9,8 @@ namespace TorsaVan.Tests
     /// <summary>
     /// A throw-away data folder for the e-file jobs: the registry points the program at it, and it
     /// holds two companies (ACME, BETA) with 1099 returns and one employee paid California wages in
-    /// the third quarter of 2025, and the preparer file. The registry values are put back after.
+    /// the third quarter of 2025, and the preparer file. ACME's payee is filed under an SSN, BETA's
+    /// under an EIN. The registry values are put back after.
     /// </summary>
     public class EfileData : IDisposable
     {
@@ -34,11 +35,11 @@ namespace TorsaVan.Tests
                 "<USZIPCd>95814</USZIPCd><ContactTitle>Payroll Manager</ContactTitle><ContactPhoneNum>9165550100</ContactPhoneNum>" +
                 "<ContactFaxNum>9165550101</ContactFaxNum><ContactEmailAddress>ann@valley.example</ContactEmailAddress>" +
                 "<EIN>111222333</EIN></Preparer>");
-            Company("ACME", "Acme Farms Inc", "12-3456789", "123-4567");
-            Company("BETA", "Beta Growers LLC", "98-7654321", "765-4321");
+            Company("ACME", "Acme Farms Inc", "12-3456789", "123-4567", "555-12-3456");
+            Company("BETA", "Beta Growers LLC", "98-7654321", "765-4321", "55-5123456");
         }
 
-        private void Company(string id, string name, string fein, string stateAccount)
+        private void Company(string id, string name, string fein, string stateAccount, string vendorTin)
         {
             string folder = Path.Combine(DataPath, id);
             Directory.CreateDirectory(folder);
@@ -55,7 +56,7 @@ namespace TorsaVan.Tests
                 Main_Vendors vendor = new Main_Vendors
                 {
                     VendorID = "V100", VendorName = "Jane Roe Consulting", Type1099 = "1099-NEC", BoxNumber1099 = "1", IdAddressInfo = vendorAddress.Id, ActiveVendor = true,
-                    FederalID = new WELSANOR.MainSecurityManager().StringEncrypt("555-12-3456", new PublicVariables().flipFlop)
+                    FederalID = new WELSANOR.MainSecurityManager().StringEncrypt(vendorTin, new PublicVariables().flipFlop)
                 };
                 db.Main_Vendors.InsertOnSubmit(vendor);
                 db.SubmitChanges();
