@@ -260,22 +260,26 @@ Partial Friend Class Module1099_ReportC1PrintDocument
         ' fgTemp1 must be assigned before the form loads whenever report 2 is chosen, because it
         ' is read here without a null check. Grid row 0 is its caption row, so data starts at row
         ' 1. intRow also starts at 1 because row 0 of rt holds the captions.
+        ' The entries grid holds the vendor's id in column 9, its form type in column 5 and the box
+        ' amount in column 8; the address is the vendor's own.
+        Dim db As New MyDatabaseContext(g_strConnectionString)
         If fgTemp1.Rows.Count > 1 Then
             For x As Integer = 1 To fgTemp1.Rows.Count - 1
                 rt.Cells(intRow, 0).Text = fgTemp1(x, 2).ToString
                 rt.Cells(intRow, 1).Text = fgTemp1(x, 3).ToString
-                rt.Cells(intRow, 2).Text = fgTemp1(x, 4).ToString
+                Dim idVendor As Long = CLng(fgTemp1(x, 9))
+                rt.Cells(intRow, 2).Text = db.Main_Vendors.Single(Function(v) v.Id = idVendor).Main_AddressInfo.Address1
 
                 '1099-NEC
                 rt.Cells(intRow, 3).Text = fgTemp1(x, 6).ToString
 
-                ' FormatCurrency uses the current culture's currency symbol and separators.
-                rt.Cells(intRow, 4).Text = FormatCurrency(fgTemp1(x, 7), 2).ToString
-                rt.Cells(intRow, 5).Text = FormatCurrency(fgTemp1(x, 8), 2).ToString
-                ' Column 7 feeds the NEC total and column 8 the miscellaneous total. For example,
-                ' rows of 100.00 and 250.50 in column 7 give a total of 350.50.
-                totalAmount += fgTemp1(x, 7)
-                totalAmount2 += fgTemp1(x, 8)
+                ' FormatCurrency uses the current culture's currency symbol and separators. A
+                ' 1099-NEC's amount goes under NON EMPLOYEE COMP and feeds its total, any other
+                ' form's under MISCELLANEOUS INC. For example, NEC rows of 100.00 and 250.50 give
+                ' a total of 350.50.
+                Dim isNec As Boolean = fgTemp1(x, 5).ToString = "1099-NEC"
+                rt.Cells(intRow, If(isNec, 4, 5)).Text = FormatCurrency(fgTemp1(x, 8), 2).ToString
+                If isNec Then totalAmount += fgTemp1(x, 8) Else totalAmount2 += fgTemp1(x, 8)
                 intRow += 1
             Next
         End If

@@ -79,7 +79,7 @@ Partial Module Module_PrintForms
                 ' remaining rows.
                 Dim objMain_1099 As Object = oDB.Main_1099.Where(Function(s) s.Id.Equals(Where_Id)).First
                 If (objMain_1099 IsNot Nothing) Then
-                    Dim Where_Vendor_Id As String = objMain_1099.Id.ToString
+                    Dim Where_Vendor_Id As String = objMain_1099.VendorID.ToString
                     Dim objMain_Vendors As Main_Vendors = oDB.Main_Vendors.Where(Function(s) s.Id.Equals(Where_Vendor_Id)).First
                     If (objMain_Vendors IsNot Nothing) Then
                         ' The fourth form starts a new page; the first page's background was drawn

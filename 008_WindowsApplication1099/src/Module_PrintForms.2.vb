@@ -77,11 +77,11 @@ Partial Module Module_PrintForms
                 ' forms already drawn stay in the document.
                 obj = dbContext.Main_1099.Where(Function(f) f.Id.Equals(lngId1099)).First()
                 If Not obj Is Nothing Then
-                    Dim id As String = obj.id.ToString()
+                    Dim id As String = obj.VendorID.ToString()
                     ' abc and abc1 are cleared for each record before the address calls use them.
                     abc = String.Empty
                     abc1 = String.Empty
-                    ' The vendor is looked up by the same id as the 1099 record, converted to a
+                    ' The vendor is looked up by the 1099 record's VendorID, converted to a
                     ' string.
                     obj2 = dbContext.Main_Vendors.Where(Function(v) v.Id.Equals(id)).First()
                     If Not obj2 Is Nothing Then

@@ -53,8 +53,8 @@ Partial Module Module_PrintForms
                 Dim item As Object = (From d In context.Main_1099 Where d.Id.Equals(nMyID)).First
                 If item Is Nothing Then Continue For
 
-                ' The vendor key is read from Corrected and matched against Main_Vendors.Id.
-                Dim strVendorID As String = item.Corrected.ToString
+                ' The vendor key is read from VendorID and matched against Main_Vendors.Id.
+                Dim strVendorID As String = item.VendorID.ToString
 
                 Dim itemVendor As Main_Vendors = (From d In context.Main_Vendors Where d.Id.Equals(strVendorID)).First
                 If itemVendor IsNot Nothing Then

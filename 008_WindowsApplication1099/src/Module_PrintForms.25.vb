@@ -102,7 +102,7 @@ Partial Module Module_PrintForms
                 ' below; the Catch then ends the whole loop, so checked rows after it get no form.
                 Dim mainRecord As Object = (From V As Main_1099 In db.Main_1099 Where V.Id.Equals(recordId)).First
                 If mainRecord IsNot Nothing Then
-                    Dim vendorId As String = mainRecord.Id.ToString
+                    Dim vendorId As String = mainRecord.VendorID.ToString
                     Dim vendorName = (From V As Main_Vendors In db.Main_Vendors Where V.Id.Equals(vendorId)).First
                     If vendorName IsNot Nothing Then
 

@@ -89,10 +89,10 @@ Partial Module Module_PrintForms
                 record1099 = (From itm In db.Main_1099 Where itm.Id.Equals(recordId) Select itm).First()
                 If Not record1099 Is Nothing Then
 
-                    Dim recordIdText As String = record1099.Id.ToString
+                    Dim recordIdText As String = record1099.VendorID.ToString
 
-                    ' The vendor is looked up by the record's Id as text. First throws the same
-                    ' way when none matches.
+                    ' The vendor is looked up by the record's VendorID as text. First throws the
+                    ' same way when none matches.
                     Dim vendor = (From itm In db.Main_Vendors Where itm.Id.Equals(recordIdText) Select itm).First()
                     If Not vendor Is Nothing Then
                         ' The page break comes before the fourth form is drawn, so a full last

@@ -48,13 +48,13 @@ Public Class Company
     End Function
 
     ''' <summary>A 1099 vendor as the vendor screen stores it (federal ID encrypted with the part's key).</summary>
-    Public Function AddVendor(ByVal vendorId As String, ByVal name As String, ByVal type1099 As String, ByVal box As String) As Long
+    Public Function AddVendor(ByVal vendorId As String, ByVal name As String, ByVal type1099 As String, ByVal box As String, Optional ByVal federalId As String = "98-7654321") As Long
         Using db = Context()
             Dim address As New Main_AddressInfo With {.Address1 = "200 Oak Ave", .Address2 = "", .City = "Peoria", .State = "IL", .Zip = "61602", .Phone = ""}
             db.Main_AddressInfo.InsertOnSubmit(address)
             db.SubmitChanges()
             Dim vendor As New Main_Vendors With {.VendorID = vendorId, .VendorName = name, .Type1099 = type1099, .BoxNumber1099 = box, .IdAddressInfo = address.Id,
-                                                  .FederalID = New WELSANOR.MainSecurityManager().StringEncrypt("98-7654321", Module_MSG.g_MSGText)}
+                                                  .FederalID = New WELSANOR.MainSecurityManager().StringEncrypt(federalId, Module_MSG.g_MSGText)}
             db.Main_Vendors.InsertOnSubmit(vendor)
             db.SubmitChanges()
             Return vendor.Id

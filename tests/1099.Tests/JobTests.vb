@@ -160,6 +160,29 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub EntriesReport_ListsEachReturnsVendorAddressAndItsAmountUnderItsFormsColumn()
+        Module_1099.AddQuickEntry1099(co.AddVendor("V100", "Acme Consulting LLC", "1099-NEC", "1"), "1099-NEC", "1", 2400.5D)
+        Module_1099.AddQuickEntry1099(co.AddVendor("V200", "Birch Design LLC", "1099-MISC", "3"), "1099-MISC", "3", 800D)
+        Press("Entries")
+        Dim entries = Application.OpenForms.OfType(Of ActivitiesForm).Single
+        Dim rows As New List(Of String)
+        Company.Answering(Sub(f)
+                              If Not TypeOf f Is Module1099_ReportC1PrintDocument Then Return
+                              Dim doc = DirectCast(f.GetType().GetProperty("C1PrintDocument1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), C1.C1Preview.C1PrintDocument)
+                              Dim table = doc.Body.Children.OfType(Of C1.C1Preview.RenderArea).Single.Children.OfType(Of C1.C1Preview.RenderTable).First
+                              For r = 1 To table.Rows.Count - 1
+                                  rows.Add(String.Join("|", Enumerable.Range(0, 6).Select(Function(c) table.Cells(r, c).Text)))
+                              Next
+                              f.Close()
+                          End Sub, Sub() entries.ActPrint.PerformClick())
+
+        ' The grid lists the MISC return first (by form type); the address is the vendor's street.
+        Assert.Equal(2, rows.Count)
+        Assert.Matches("^V200\|Birch Design LLC\|200 Oak Ave\|3\|\|\D*800\.00$", rows(0))
+        Assert.Matches("^V100\|Acme Consulting LLC\|200 Oak Ave\|1\|\D*2,400\.50\|$", rows(1))
+    End Sub
+
+    <Fact>
     Public Sub NewReturn_TheNecEntryScreenSavesItsBoxesIntoTheFieldsTheE_FileAndPrintRead()
         Utility.g_MyVendorID = co.AddVendor("V100", "Acme Consulting LLC", "1099-NEC", "1")
         Utility.g_My1099Form = "1099-NEC"
