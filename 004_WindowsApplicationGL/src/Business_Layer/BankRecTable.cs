@@ -263,6 +263,21 @@ public class BankRecTable
 		}
 	}
 
+	// Read by the old reconciliation wizard (frmBankReconcilation): the net amount of the row
+	// (credits are negative), its ledger detail id, the entry's type ("JE" journal entry, "AC"
+	// check) and the statement fields its credit grid sorts by.
+	public decimal amount => creditAmount + debitAmount;
+
+	public long ID => idLedgerDetails;
+
+	public string glMasterType { get; set; }
+
+	public string BankTrnsSerialNumber { get; set; }
+
+	public DateTime StatementDate { get; set; }
+
+	public decimal StatementBalance { get; set; }
+
 	[MethodImpl(MethodImplOptions.NoInlining)]
 	public BankRecTable()
 	{

@@ -135,5 +135,7 @@ namespace WindowsApplication_GL.Business_Layer
         public decimal budget10 { get { return month == 10 ? monthlyAmount : 0; } }
         public decimal budget11 { get { return month == 11 ? monthlyAmount : 0; } }
         public decimal budget12 { get { return month == 12 ? monthlyAmount : 0; } }
+        /// <summary>The budget's year and month (January for an annual budget), as the older budget statement reads it.</summary>
+        public DateTime yearMonth { get { return new DateTime(year, month == 0 ? 1 : month, 1); } }
     }
 }

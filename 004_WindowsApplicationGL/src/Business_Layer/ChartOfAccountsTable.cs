@@ -146,6 +146,34 @@ namespace WindowsApplication_GL.Business_Layer
             }
         }
 
+        /// <summary>
+        /// An account as the older statements read it: the account types of the inventory accounts
+        /// (as in chartOfAccounts), the start of a consolidated account's range (the account
+        /// itself, through accountConsolidateThru), the dates it is in use (effective from the
+        /// start, no inactive date: the chart does not store them), and the inventory and grouped
+        /// accounts' marks, which the chart does not store either. They are no columns of the
+        /// combos the chart is bound to.
+        /// </summary>
+        public enum ACCOUNT_TYPES
+        {
+            INVENTORY = 8,
+            COST_OF_SALE = 9,
+            INVENTORY_ENDING = 10
+        }
+
+        [System.ComponentModel.Browsable(false)]
+        public float accountConsolidateFrom { get { return accountNumber; } }
+        [System.ComponentModel.Browsable(false)]
+        public System.DateTime effectiveDate { get; set; }
+        [System.ComponentModel.Browsable(false)]
+        public System.DateTime? inactiveDate { get; set; }
+        [System.ComponentModel.Browsable(false)]
+        public bool isInventory { get; set; }
+        [System.ComponentModel.Browsable(false)]
+        public int inventoryType { get; set; }
+        [System.ComponentModel.Browsable(false)]
+        public System.Collections.Generic.List<long> accounts { get; set; } = new System.Collections.Generic.List<long>();
+
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public ChartOfAccountsTable()
         {

@@ -36,5 +36,23 @@ namespace WindowsApplication_GL.Business_Layer
         /// </summary>
         public string activityType { get; set; } = string.Empty;
         public string headerType { get; set; } = string.Empty;
+
+        /// <summary>
+        /// A group as the older statements (frmReportPL, frmReportPLComparative,
+        /// frmReportBudgetComparativeIncomeStatement) read it: a sub-group, its account range
+        /// (header to total account, consolidated through consolidateThru). The section a sub-group
+        /// belongs to (SUB_GROUP_NUMBER, accountTypeBlockID, accountGroup) and its header and total
+        /// marks are not stored in the group table; they stay at their defaults, so these
+        /// statements show no sub-groups.
+        /// </summary>
+        public bool isSubGroup { get { return subGroup; } }
+        public float startRange { get { return headerAccount; } }
+        public float endRange { get { return totalAccount; } }
+        public float RANGE_END { get { return consolidateThru; } }
+        public byte SUB_GROUP_NUMBER { get; set; }
+        public int accountTypeBlockID { get; set; }
+        public string accountGroup { get; set; } = string.Empty;
+        public bool isHeader { get; set; }
+        public bool isTotal { get; set; }
     }
 }

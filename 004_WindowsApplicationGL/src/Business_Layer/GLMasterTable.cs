@@ -94,6 +94,15 @@ namespace WindowsApplication_GL.Business_Layer
 			}
 		}
 
+		// The opening balance as the old screens read it: its debit side and its credit side
+		// (debitAmount - creditAmount == openingBalance).
+		public decimal debitAmount => openingBalance > decimal.Zero ? openingBalance : decimal.Zero;
+
+		public decimal creditAmount => openingBalance < decimal.Zero ? -openingBalance : decimal.Zero;
+
+		// The year of the opening balance, as the old budget comparative statement reads it.
+		public int noType => beginningYear;
+
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		public GLMasterTable()
 		{

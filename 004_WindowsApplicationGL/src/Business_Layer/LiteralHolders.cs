@@ -91,6 +91,22 @@ namespace WindowsApplication_GL
         public const string TEXT_LETTER_4_YOUR_MINIMA = "Sincerely,";
     }
 
+    /// <summary>The old check register's formats and layout files (the New screen's two reports).</summary>
+    static class config
+    {
+        public const string REPORT_OPTION_NORMAL_FORMAT = "Cash Book";
+        public const string REPORT_OPTION_WITH_RUNNING_BALANCE = "Check Register";
+        public const string REPORT_CHK_REGISTER_1 = "/Report_Templates/Deposit_And_Check_Register_Report";
+        public const string REPORT_CHK_REGISTER_WITH_RUNNING_BALANCE_2 = "/Report_Templates/Check_Register_Report_New_Running_Balance";
+        public const string REPORT_XML = ".xml";
+    }
+
+    /// <summary>The prefix of the older comparative statement's total rows.</summary>
+    static class constantsRes
+    {
+        public const string prefTotal = "Total";
+    }
+
     static class NumberConstants
     {
         public const int ZERO_INT = 0;

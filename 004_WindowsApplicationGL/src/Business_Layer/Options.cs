@@ -14,6 +14,7 @@ namespace WindowsApplication_GL.Business_Layer
         public float endAccountNumber { get; set; }
         public string accountNumbers { get; set; }
         public string fileInProgress { get; set; }
+        public long idChartOfAccounts { get; set; }
 
         public Options()
         {

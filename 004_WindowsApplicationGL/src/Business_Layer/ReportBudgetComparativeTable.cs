@@ -179,5 +179,7 @@ namespace WindowsApplication_GL.Business_Layer
         public decimal glBalance { get { return debitAmount + creditAmount; } }
         /// <summary>The order the report keeps its rows in within a group: the account number.</summary>
         public float responseLine { get { return accountNumber; } }
+        /// <summary>The posting's transaction code, as the older budget statement reads it (not stored: 0).</summary>
+        public short transactionCode { get; set; }
     }
 }

@@ -127,5 +127,23 @@ namespace WindowsApplication_GL.Business_Layer
         /// it 0, so rows are listed without sub-groups.
         /// </summary>
         public long accountGroupID { get; set; }
+        /// <summary>
+        /// A row as the older comparative statement (frmReportPLComparative) reads it: its account
+        /// and department, the accounts a consolidated row groups (not stored: empty), its
+        /// differences, and its percentages, the same before and after a group's sign.
+        /// </summary>
+        public long accountIndex { get { return idChartOfAccounts; } }
+        public long divisionNumber { get { return idDept; } }
+        public System.Collections.Generic.List<int> acctRange { get; set; } = new System.Collections.Generic.List<int>();
+        public decimal currDiff { get { return currDiffAmt; } }
+        public decimal priorYtdDiff { get { return priorYtdDiffAmt; } }
+        public decimal before { get { return ytdPer; } }
+        public decimal after { get { return ytdPer; } }
+        public decimal currPerBefore { get { return currPeriodPer; } }
+        public decimal currPerAfter { get { return currPeriodPer; } }
+        public decimal priorYearCurrPerBefore { get { return priorYearCurrPer; } }
+        public decimal priorYearCurrPerAfter { get { return priorYearCurrPer; } }
+        public decimal priorYtdPerBefore { get { return priorYtdPer; } }
+        public decimal priorYtdPerAfter { get { return priorYtdPer; } }
     }
 }

@@ -50,6 +50,18 @@ namespace WindowsApplication_GL.Business_Layer
         public string pageOptions { get; set; }
         public string dateAndTime { get; set; }
         public bool showPageCount { get; set; }
+        /// <summary>
+        /// A posting as the older income statement (frmReportPL) reads it: its period and year's
+        /// amounts, its net amount (credits are negative), its date, its inventory amount and the
+        /// order of its row in a group (the account number, so a sub-header's row comes before its
+        /// accounts and its subtotal after them).
+        /// </summary>
+        public decimal amFromToNoSign { get { return fromToAccountTotal; } }
+        public decimal amYTDNoSing { get { return ytdAccountTotal; } }
+        public decimal amount { get { return debitAmount + creditAmount; } }
+        public DateTime? aeTimeStamp { get { return entryDate; } }
+        public decimal units { get { return debitAmount + creditAmount; } }
+        public float summationOrder { get { return accountNumber; } }
 
 
         public ReportPLTable()

@@ -15,6 +15,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 {
     public partial class frmGlDebitQuickEntry : C1RibbonForm
     {
+        // The chart of accounts and the vendors the handlers below look a name up in (read from
+        // the company's database when used), and the cash account they last matched.
+        private static System.Collections.Generic.List<ChartOfAccountsTable> chartOfAccountsTable => new GLController().populateChartOfAccounts();
+        private static System.Collections.Generic.List<MainVendorTable> mainVendorTable => new GLController().populateMainVendors();
+        private string cashAccountName = string.Empty;
+        private float cashAccountNumber;
+
         #region cmbCashAccountName_Leave
         private void cmbCashAccountName_Leave(object sender, EventArgs e)
         {

@@ -607,8 +607,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                         // excluded transaction codes are read from settings and parsed with
                         // Convert.ToInt16, which throws if one is not a number.
                         return (r.accountNumber == inventoryInfo.accountNumber &&
-                                (DateTime.Parse(r.entryDate.ToShortDateString()) >= inventoryStartDate &&
-                                DateTime.Parse(r.entryDate.ToShortDateString()) <= inventoryEndDate) &&
+                                (DateTime.Parse(r.entryDate.Value.ToShortDateString()) >= inventoryStartDate &&
+                                DateTime.Parse(r.entryDate.Value.ToShortDateString()) <= inventoryEndDate) &&
                                 r.transactionCode != Convert.ToInt16(PublicVariables._ModTalritorVariable23.Return()) &&
                                 r.transactionCode != Convert.ToInt16(PublicVariables._ModTalritorVariable24.Return()) &&
                                 r.transactionCode != Convert.ToInt16(PublicVariables._ModTalritorVariable25.Return()) &&
@@ -623,8 +623,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 List<ReportBudgetComparativeTable> temp = allAccountsData.FindAll(delegate(ReportBudgetComparativeTable r)
                 {
                     return (r.accountNumber == inventoryInfo.accountNumber &&
-                              (DateTime.Parse(r.entryDate.ToShortDateString()) >= inventoryStartDate &&
-                              DateTime.Parse(r.entryDate.ToShortDateString()) <= options.endDate) &&
+                              (DateTime.Parse(r.entryDate.Value.ToShortDateString()) >= inventoryStartDate &&
+                              DateTime.Parse(r.entryDate.Value.ToShortDateString()) <= options.endDate) &&
                               r.transactionCode != Convert.ToInt16(PublicVariables._ModTalritorVariable27.Return()) &&
                               r.transactionCode != Convert.ToInt16(PublicVariables._ModTalritorVariable28.Return()) &&
                               r.transactionCode != Convert.ToInt16(PublicVariables._ModTalritorVariable29.Return()) &&

@@ -72,5 +72,75 @@ namespace WindowsApplication_GL.Presentation_Layer
             // no state carried over.
             return reportBudgetComparativeTable;
         }
+
+        /// <summary>
+        /// The column selectors setNetOrIncomeLossTotals sums each of the six groups with (one
+        /// shared instance, fsf): six a column, in the order of the row's columns there.
+        /// </summary>
+        private sealed class tf
+        {
+            internal static readonly tf fsf = new tf();
+
+            internal decimal gbr(ReportBudgetComparativeTable x) { return x.actualAmount; }
+            internal decimal gbs(ReportBudgetComparativeTable x) { return x.actualAmount; }
+            internal decimal gbt(ReportBudgetComparativeTable x) { return x.actualAmount; }
+            internal decimal gbu(ReportBudgetComparativeTable x) { return x.actualAmount; }
+            internal decimal gbv(ReportBudgetComparativeTable x) { return x.actualAmount; }
+            internal decimal gbw(ReportBudgetComparativeTable x) { return x.actualAmount; }
+            internal decimal gbx(ReportBudgetComparativeTable x) { return x.actualBudgetAmount; }
+            internal decimal gby(ReportBudgetComparativeTable x) { return x.actualBudgetAmount; }
+            internal decimal gbz(ReportBudgetComparativeTable x) { return x.actualBudgetAmount; }
+            internal decimal gca(ReportBudgetComparativeTable x) { return x.actualBudgetAmount; }
+            internal decimal gcb(ReportBudgetComparativeTable x) { return x.actualBudgetAmount; }
+            internal decimal gcc(ReportBudgetComparativeTable x) { return x.actualBudgetAmount; }
+            internal decimal gcd(ReportBudgetComparativeTable x) { return x.actualBudgetVarianceAmount; }
+            internal decimal gce(ReportBudgetComparativeTable x) { return x.actualBudgetVarianceAmount; }
+            internal decimal gcf(ReportBudgetComparativeTable x) { return x.actualBudgetVarianceAmount; }
+            internal decimal gcg(ReportBudgetComparativeTable x) { return x.actualBudgetVarianceAmount; }
+            internal decimal gch(ReportBudgetComparativeTable x) { return x.actualBudgetVarianceAmount; }
+            internal decimal gci(ReportBudgetComparativeTable x) { return x.actualBudgetVarianceAmount; }
+            internal decimal gcj(ReportBudgetComparativeTable x) { return x.ytdBudgetAmount; }
+            internal decimal gck(ReportBudgetComparativeTable x) { return x.ytdBudgetAmount; }
+            internal decimal gcl(ReportBudgetComparativeTable x) { return x.ytdBudgetAmount; }
+            internal decimal gcm(ReportBudgetComparativeTable x) { return x.ytdBudgetAmount; }
+            internal decimal gcn(ReportBudgetComparativeTable x) { return x.ytdBudgetAmount; }
+            internal decimal gco(ReportBudgetComparativeTable x) { return x.ytdBudgetAmount; }
+            internal decimal gcp(ReportBudgetComparativeTable x) { return x.ytdBudgetVarianceAmount; }
+            internal decimal gcq(ReportBudgetComparativeTable x) { return x.ytdBudgetVarianceAmount; }
+            internal decimal gcr(ReportBudgetComparativeTable x) { return x.ytdBudgetVarianceAmount; }
+            internal decimal gcs(ReportBudgetComparativeTable x) { return x.ytdBudgetVarianceAmount; }
+            internal decimal gct(ReportBudgetComparativeTable x) { return x.ytdBudgetVarianceAmount; }
+            internal decimal gcu(ReportBudgetComparativeTable x) { return x.ytdBudgetVarianceAmount; }
+            internal decimal gcv(ReportBudgetComparativeTable x) { return x.ytdAmount; }
+            internal decimal gcw(ReportBudgetComparativeTable x) { return x.ytdAmount; }
+            internal decimal gcx(ReportBudgetComparativeTable x) { return x.ytdAmount; }
+            internal decimal gcy(ReportBudgetComparativeTable x) { return x.ytdAmount; }
+            internal decimal gcz(ReportBudgetComparativeTable x) { return x.ytdAmount; }
+            internal decimal gda(ReportBudgetComparativeTable x) { return x.ytdAmount; }
+            internal decimal gdb(ReportBudgetComparativeTable x) { return x.actualPercentage; }
+            internal decimal gdc(ReportBudgetComparativeTable x) { return x.actualPercentage; }
+            internal decimal gdd(ReportBudgetComparativeTable x) { return x.actualPercentage; }
+            internal decimal gde(ReportBudgetComparativeTable x) { return x.actualPercentage; }
+            internal decimal gdf(ReportBudgetComparativeTable x) { return x.actualPercentage; }
+            internal decimal gdg(ReportBudgetComparativeTable x) { return x.actualPercentage; }
+            internal decimal gdh(ReportBudgetComparativeTable x) { return x.actualBudgetVariancePercentage; }
+            internal decimal gdi(ReportBudgetComparativeTable x) { return x.actualBudgetVariancePercentage; }
+            internal decimal gdj(ReportBudgetComparativeTable x) { return x.actualBudgetVariancePercentage; }
+            internal decimal gdk(ReportBudgetComparativeTable x) { return x.actualBudgetVariancePercentage; }
+            internal decimal gdl(ReportBudgetComparativeTable x) { return x.actualBudgetVariancePercentage; }
+            internal decimal gdm(ReportBudgetComparativeTable x) { return x.actualBudgetVariancePercentage; }
+            internal decimal gdn(ReportBudgetComparativeTable x) { return x.ytdPercentage; }
+            internal decimal gdo(ReportBudgetComparativeTable x) { return x.ytdPercentage; }
+            internal decimal gdp(ReportBudgetComparativeTable x) { return x.ytdPercentage; }
+            internal decimal gdq(ReportBudgetComparativeTable x) { return x.ytdPercentage; }
+            internal decimal gdr(ReportBudgetComparativeTable x) { return x.ytdPercentage; }
+            internal decimal gds(ReportBudgetComparativeTable x) { return x.ytdPercentage; }
+            internal decimal gdt(ReportBudgetComparativeTable x) { return x.ytdBudgetVariancePercentage; }
+            internal decimal gdu(ReportBudgetComparativeTable x) { return x.ytdBudgetVariancePercentage; }
+            internal decimal gdv(ReportBudgetComparativeTable x) { return x.ytdBudgetVariancePercentage; }
+            internal decimal gdw(ReportBudgetComparativeTable x) { return x.ytdBudgetVariancePercentage; }
+            internal decimal gdx(ReportBudgetComparativeTable x) { return x.ytdBudgetVariancePercentage; }
+            internal decimal gdy(ReportBudgetComparativeTable x) { return x.ytdBudgetVariancePercentage; }
+        }
     }
 }

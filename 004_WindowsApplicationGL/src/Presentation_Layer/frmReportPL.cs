@@ -39,6 +39,11 @@ namespace WindowsApplication_GL.Presentation_Layer
 		private bool includeAccountNumbers = false;
 		private List< float > pageBreakAcctNumbers = new List< float >();
 		private string yearEndMonth = String.Empty;
+		// The indents of the supporting schedule's rows (with account numbers, spaceTwo), as the
+		// New statement writes them, and the year-end months, the calendar year's first.
+		private readonly string spaceOne = "      ";
+		private readonly string spaceTwo = "    : ";
+		private readonly string[] gridMonths = { "12", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11" };
 		private System.ComponentModel.IContainer components = null;
 		public frmReportPL()
 		{

@@ -313,9 +313,9 @@ namespace C1.Win.C1List
                     fields = TypeDescriptor.GetProperties(rows[0]);
                 if (fields == null)
                     AddColumn(new C1DataColumn("Value", null, true));
-                else // child lists (a LINQ entity's EntitySet) are no columns
+                else // child lists (a LINQ entity's EntitySet) and fields marked [Browsable(false)] are no columns
                     foreach (PropertyDescriptor field in fields)
-                        if (field.PropertyType == typeof(string) || field.PropertyType.IsArray || !typeof(IEnumerable).IsAssignableFrom(field.PropertyType))
+                        if (field.IsBrowsable && (field.PropertyType == typeof(string) || field.PropertyType.IsArray || !typeof(IEnumerable).IsAssignableFrom(field.PropertyType)))
                             AddColumn(new C1DataColumn(field.Name, field, false));
             }
             else if (!string.IsNullOrEmpty(propBag))
