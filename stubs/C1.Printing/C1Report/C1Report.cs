@@ -40,6 +40,12 @@
 // A Group starts a block whenever its By column changes (records are kept in order within each
 // group), headed by Text ({column} puts in the group's value; default "By: value"), with totals
 // of the Sum columns after it when Footer="true".
+//
+// A Detail may hold marks: rows the code flags with a marker text in one of their columns.
+//   <Mark Value="payableTo" Is="TOTALMARK" Text="Total" Bold="true"/>
+// A record whose Value column holds the Is text is a marked row: its cell of that column prints
+// Text instead of the marker (nothing when Text is not given) or, with Rule="true", a rule across
+// the cell (e.g. the line over a total); Bold="true" prints the whole row in bold.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -120,6 +126,14 @@ namespace C1.C1Report
         public FieldCollection Fields { get; } = new FieldCollection();
         internal float Height;
         internal bool NewPage;
+        internal readonly List<Mark> Marks = new List<Mark>();
+    }
+
+    /// <summary>A marker text the code puts in a column of a row, and how the layout prints that row.</summary>
+    internal sealed class Mark
+    {
+        public string Value, Is, Text;
+        public bool Bold, Rule;
     }
 
     public class SectionCollection
@@ -241,6 +255,8 @@ namespace C1.C1Report
                 section.Height = (Number(e, "Height") ?? 0) * 72;
                 section.NewPage = string.Equals((string)e.Attribute("NewPage"), "true", StringComparison.OrdinalIgnoreCase);
                 foreach (XElement f in e.Elements("Field")) section.Fields.Add(ReadField(f));
+                foreach (XElement m in e.Elements("Mark"))
+                    section.Marks.Add(new Mark { Value = (string)m.Attribute("Value"), Is = (string)m.Attribute("Is"), Text = (string)m.Attribute("Text") ?? "", Bold = Flag(m, "Bold"), Rule = Flag(m, "Rule") });
             }
             pages = null;
         }
@@ -404,6 +420,7 @@ namespace C1.C1Report
         List<Field> columns;
         float[] colX, colW;
         Func<string, object> pageRecord;
+        List<Mark> rowMarks = new List<Mark>();
 
         public ReportComposer(C1Report report)
         {
@@ -567,12 +584,21 @@ namespace C1.C1Report
             try { return Convert.ToDecimal(value, CultureInfo.CurrentCulture); } catch (Exception) { return 0; }
         }
 
+        string ColumnOf(Field f) => f.Value ?? (string.IsNullOrEmpty(f.Text) && records.Columns.Contains(f.Name, StringComparer.OrdinalIgnoreCase) ? f.Name : null);
+
         object ValueOf(Field f, Func<string, object> row)
         {
             if (row == null) return null;
-            string column = f.Value ?? (string.IsNullOrEmpty(f.Text) && records.Columns.Contains(f.Name, StringComparer.OrdinalIgnoreCase) ? f.Name : null);
+            string column = ColumnOf(f);
             return column == null ? null : row(column);
         }
+
+        /// <summary>The mark of the row being drawn whose marker sits in this field's column.</summary>
+        Mark MarkOf(Field f) => rowMarks.FirstOrDefault(m => string.Equals(m.Value, ColumnOf(f), StringComparison.OrdinalIgnoreCase));
+
+        string CellText(Field f, Func<string, object> row) => MarkOf(f)?.Text ?? Display(f, row);
+
+        Font RowFont(Font ff) => rowMarks.Any(m => m.Bold) && !ff.Bold ? new Font(ff, ff.Style | FontStyle.Bold) : ff;
 
         string Display(Field f, Func<string, object> row)
         {
@@ -640,11 +666,15 @@ namespace C1.C1Report
                 });
                 return;
             }
-            AddText(Display(f, row), ff, rect, f.Align);
+            if (MarkOf(f)?.Rule == true)
+                page.Ops.Add(new LineOp { Color = Color.Black, Width = 0.5f, P1 = new PointF(rect.Left + 2, rect.Top + rect.Height / 2), P2 = new PointF(rect.Right - 2, rect.Top + rect.Height / 2) });
+            AddText(CellText(f, row), RowFont(ff), rect, f.Align);
         }
 
         void DrawDetail(Section detail, Func<string, object> row)
         {
+            List<Mark> marks = detail.Marks.Where(m => m.Value != null && !string.IsNullOrEmpty(m.Is) && Text(row(m.Value)) == m.Is).ToList();
+            rowMarks = marks;
             // The height of the row of columns: the tallest wrapped value.
             float rowHeight = 0;
             var texts = new string[columns.Count];
@@ -652,19 +682,22 @@ namespace C1.C1Report
             {
                 Field f = columns[i];
                 if (f.IsPicture) { rowHeight = Math.Max(rowHeight, f.Height ?? 0); continue; }
-                texts[i] = Display(f, row);
-                Font ff = FontOf(f);
+                texts[i] = CellText(f, row);
+                Font ff = RowFont(FontOf(f));
                 float h = string.IsNullOrEmpty(texts[i]) ? Measure.LineHeight(ff)
                     : Measure.Height(texts[i], ff, colW[i] - 4, Format(f.Align));
                 rowHeight = Math.Max(rowHeight, h + 2);
             }
             float placed = detail.Fields.Any(f => f.Left != null) ? SectionHeight(new Section(SectionTypeEnum.Detail) { Height = detail.Height }.With(detail.Fields.Where(f => f.Left != null)), row) : 0;
             float height = Math.Max(Math.Max(rowHeight, placed), detail.Height);
+            rowMarks = new List<Mark>();
             Space(height);
+            rowMarks = marks;
             for (int i = 0; i < columns.Count; i++)
                 DrawField(columns[i], row, new RectangleF(colX[i] + 1, y + 1, Math.Max(1, colW[i] - 2), height - 1), FontOf(columns[i]));
             DrawFields(detail, row, height);
             y += height;
+            rowMarks = new List<Mark>();
         }
 
         void GroupHeader(GroupDef g, Func<string, object> row)
