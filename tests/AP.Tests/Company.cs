@@ -253,6 +253,16 @@ namespace AP.Tests
             b.PerformClick();
         }
 
+        /// <summary>Types text into a grid cell through the cell's editor, as the user does (the edit events follow).</summary>
+        public static void Type(C1.Win.C1FlexGrid.C1FlexGrid grid, int row, string col, string text)
+        {
+            const BindingFlags flags = BindingFlags.Instance | BindingFlags.NonPublic;
+            grid.Focus();
+            Assert.True((bool)grid.GetType().GetMethod("StartEditing", flags).Invoke(grid, new object[] { row, grid.Cols[col].Index, text, false }));
+            if (grid.Cols[col].Editor != null) grid.Cols[col].Editor.Text = text;
+            grid.GetType().GetMethod("FinishEditing", flags).Invoke(grid, new object[] { false });
+        }
+
         static IEnumerable<Button> Buttons(Control c) => All(c).OfType<Button>();
 
         public static IEnumerable<Control> All(Control c) => c.Controls.Cast<Control>().SelectMany(x => new[] { x }.Concat(All(x)));

@@ -124,6 +124,75 @@ namespace AP.Tests
         }
 
         [Fact]
+        public void APEntries_SavesATypedInvoiceWithItsLine_AndAnEditOfIt()
+        {
+            using (var co = Company.WithChart())
+            {
+                co.Ribbon("btnAPEntries");
+                var list = Company.Window<frmAPEntries>();
+                Company.Press(list, "btnAdd");
+                var add = Company.Window<frmAddNewAPEntries>();
+                string told = null;
+                Company.Answering(f => { told = Company.Message(f); Company.Press(f, "OK"); }, () => Company.Press(add, "btnOk"));
+                Assert.StartsWith("Please enter a valid vendor or click Ledger", told);
+
+                var vendor = Company.Field<C1.Win.C1List.C1Combo>(add, "cmbVendorCode");
+                vendor.Text = "V001";
+                add.GetType().GetMethod("cmbVendorCode_KeyPress", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic)
+                    .Invoke(add, new object[] { vendor, new KeyPressEventArgs('\r') });
+                Company.Field<Control>(add, "txtInvoiceNumber").Text = "INV-1";
+                Date(add, "invoiceDate", DateTime.Today);
+                Date(add, "invoiceDueDate", DateTime.Today);
+                var grd = Company.Field<C1.Win.C1FlexGrid.C1FlexGrid>(add, "grd");
+                Company.Type(grd, 1, "Accounts", "7510");
+                Company.Type(grd, 1, "Amount", "250.00");
+                Company.Press(add, "btnOk");
+                add.Close();
+
+                var ledger = Company.Field<C1.Win.C1FlexGrid.C1FlexGrid>(list, "grdAPLedger");
+                ledger.Select(Enumerable.Range(1, ledger.Rows.Count - 1).Single(r => (string)ledger[r, "InvoiceNum"] == "INV-1"), 1);
+                Company.Press(list, "btnUpdate");
+                var edit = Company.Window<frmAddNewAPEntries>();
+                Company.Field<Control>(edit, "txtItemDescription").Text = "March rent";
+                Company.Press(edit, "btnOk");
+
+                Assert.True(edit.IsDisposed);
+                using (var db = co.Context())
+                {
+                    AP_Ledger invoice = db.AP_Ledger.Single();
+                    Assert.Equal(250m, invoice.OriginalAmount);
+                    Assert.Equal("March rent", invoice.ItemDescription);
+                    Assert.Equal(db.Main_Vendors.Single().Id, invoice.IdVendor);
+                    AP_LedgerDetails line = db.AP_LedgerDetails.Single();
+                    Assert.Equal(invoice.Id, line.IdAPLedger);
+                    Assert.Equal(db.GL_ChartOfAccounts.Single(a => a.AccountNumber == 7510).Id, line.IdChartOfAccounts);
+                    Assert.Equal(250m, line.Amount);
+                }
+            }
+        }
+
+        [Fact]
+        public void APEntries_PrintsThePayablesListingWithWhatEachInvoiceHasBeenPaid()
+        {
+            using (var co = Company.WithChart())
+            {
+                co.Invoice("INV-1", 7510, 250m, -20);
+                co.PayAll();
+                co.Invoice("INV-2", 7530, 75.25m, 2);
+
+                co.Ribbon("btnAPEntries");
+                var list = Company.Window<frmAPEntries>();
+                Date(list, "dateFrom", DateTime.Today.AddMonths(-2));
+                Company.Field<RadioButton>(list, "rbALL").PerformClick();
+                string text = co.Report(() => Company.Press(list, "btnPrint"));
+
+                // Amounts print with '#' digits: 250.00 as "250", nothing for a zero paid.
+                Assert.Matches(@"INV-1 +\S+ +\S+ +250 +250\r?\n", text);
+                Assert.Matches(@"INV-2 +\S+ +\S+ +75\.25\r?\n", text);
+            }
+        }
+
+        [Fact]
         public void APEntries_DeletesTheSelectedInvoiceWithItsLines()
         {
             using (var co = Company.WithChart())
@@ -401,6 +470,9 @@ namespace AP.Tests
                 Assert.Matches(@"1001 +Acme Supplies", text);
                 Assert.Matches(@"INV-1 .*250\.00", text);
                 Assert.Matches(@"INV-2 .*75\.25", text);
+                Assert.Matches(@"Total +325\.25", text);
+                Assert.DoesNotContain("PageBreakJSV", text);
+                Assert.DoesNotContain("TOTALMARK", text);
             }
         }
 

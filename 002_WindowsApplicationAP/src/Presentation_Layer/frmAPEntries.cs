@@ -585,6 +585,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 apLedger.invoiceNum = grdAPLedger[i, "InvoiceNum"].ToString();
                 // The amount is parsed back from the two-decimal text written by FillGrd.
                 apLedger.originalAmount = decimal.Parse(grdAPLedger[i, "OriginalAmount"].ToString());
+                apLedger.balance = decimal.Parse(grdAPLedger[i, "Balance"].ToString());
 
                 // An empty Paid cell leaves the entry's default paid value.
                 if (grdAPLedger[i, "Paid"] != null)
