@@ -353,13 +353,14 @@ namespace WindowsApplication_GL
         static class ApplicationVariables
         {
             public const int COL_IDENTRY = 0;
-            public const int COL_ITEM_NUMBER = 1;
-            public const int COL_CHECK_NUMBER = 2;
-            public const int COL_ITEM_NUMBER_INDEX = 3;
-            public const int COL_ITEM_DESC_INDEX = 4;
-            public const int COL_VENDOR_INDEX = 5;
-            public const int COL_AMOUNT_INDEX = 6;
-            public const int COL_DEPT_INDEX = 7;
+            // The columns of the quick credit grid, where its account and vendor handlers put them.
+            public const int COL_ITEM_NUMBER = 10;
+            public const int COL_CHECK_NUMBER = 11;
+            public const int COL_ITEM_NUMBER_INDEX = 1;
+            public const int COL_ITEM_DESC_INDEX = 6;
+            public const int COL_VENDOR_INDEX = 7;
+            public const int COL_AMOUNT_INDEX = 4;
+            public const int COL_DEPT_INDEX = 9;
             public const string DEFAULT_CASH_ACCOUNT = "1000";
         }
     }

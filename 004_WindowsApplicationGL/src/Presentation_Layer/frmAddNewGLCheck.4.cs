@@ -50,7 +50,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 ledger.invoiceDate = new DateTime(year, month, day);
             }
             if (cmbJournal.Text != string.Empty)
-                ledger.idJournal = journals.Find(q => q.journalName == cmbJournal.Text).id;
+                ledger.idJournal = journals.Find(q => q.journalID == cmbJournal.Text).id;
             ledger.invoiceNumber = txtInvoiceNumber.Text;
             ledger.additionalEntryDesc = txtDescription.Text;
             // decimal.Parse throws FormatException when the total box is empty or not numeric, so
@@ -94,7 +94,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 ledger.invoiceDate = new DateTime(year, month, day);
             }
             if (cmbJournal.Text != string.Empty)
-                ledger.idJournal = journals.Find(q => q.journalName == cmbJournal.Text).id;
+                ledger.idJournal = journals.Find(q => q.journalID == cmbJournal.Text).id;
             ledger.invoiceNumber = txtInvoiceNumber.Text;
             ledger.additionalEntryDesc = txtDescription.Text;
             ledger.totalAmount = decimal.Parse(txtDebitTotalAmount.Text);
@@ -151,7 +151,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 ledger.invoiceDate = new DateTime(year, month, day);
             }
             if (cmbJournal.Text != string.Empty)
-                ledger.idJournal = journals.Find(q => q.journalName == cmbJournal.Text).id;
+                ledger.idJournal = journals.Find(q => q.journalID == cmbJournal.Text).id;
             ledger.invoiceNumber = txtInvoiceNumber.Text;
             ledger.additionalEntryDesc = txtDescription.Text;
             ledger.totalAmount = decimal.Parse(txtDebitTotalAmount.Text);

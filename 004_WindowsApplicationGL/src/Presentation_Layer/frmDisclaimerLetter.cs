@@ -61,10 +61,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             GLController glctrlrref = new GLController();
 
             MainBusinessInfoTable mbi = glctrlrref.populateMainBusinessInfo();
-            // This template file has the same name as the saved letter but lives under
-            // programPath. It is read with XmlDocument for the preparer fields only, not
-            // deserialized as a DisclaimerLetter.
-            string ADLFileName = VeltaTec.programPath + "\\AMEDisclaimerLetter.xml";
+            // This template file has the same name as the saved letter but lives in the program's
+            // folder (programPath, joined as for Reports/). It is read with XmlDocument for the
+            // preparer fields only, not deserialized as a DisclaimerLetter.
+            string ADLFileName = VeltaTec.programPath + "AMEDisclaimerLetter.xml";
 
             DisclaimerLetter dlin = new DisclaimerLetter();
             DisclaimerLetterTable dlt = new DisclaimerLetterTable();

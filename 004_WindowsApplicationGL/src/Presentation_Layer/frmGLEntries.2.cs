@@ -544,7 +544,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     glPrintEntries = glPrintEntries.OrderBy(checkNum => checkNum.checkNum).ToList();
 
 
-                if (cmbYears.Text == "年 %")
+                if (cmbYears.Text == "ALL")
                 {
                     // The report reads the period only from the first entry, so fromDate and
                     // toDate are set on element 0 alone.

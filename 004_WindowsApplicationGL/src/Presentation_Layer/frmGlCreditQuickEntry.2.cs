@@ -107,7 +107,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void checkNoColHandler(C1FlexGrid grd)
         {
-            grd.Select(grd.Row, grd.Cols["Item No"].Index);
+            grd.Select(grd.Row, grd.Cols["Item"].Index);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -121,7 +121,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 grd[grd.Row, "DeptRefID"] = String.Empty;
 
-                var itemNumber = grd.GetData(grd.Row, "Item No");
+                var itemNumber = grd.GetData(grd.Row, "Item");
 
                 // Item numbers are only assigned once per row; the next number is one above the
                 // largest already in the grid.
@@ -129,10 +129,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     var lastItemNumber = FindLargestItemNumber();
                     lastItemNumber++;
-                    grd[grd.Row, "Item No"] = lastItemNumber.ToString();
+                    grd[grd.Row, "Item"] = lastItemNumber.ToString();
                 }
 
-                grd.Select(grd.Row + 1, grd.Cols["Dept"].Index);
+                grd.Select(grd.Row + 1, grd.Cols["Department"].Index);
 
             }
             else
@@ -149,16 +149,16 @@ namespace WindowsApplication_GL.Presentation_Layer
                     grd[grd.Row, "DeptRefID"] = dept.departmentID;
                     grd[grd.Row, "DeptTextID"] = dept.id;
 
-                    var itemNumber = grd.GetData(grd.Row, "Item No");
+                    var itemNumber = grd.GetData(grd.Row, "Item");
 
                     if (itemNumber == null)
                     {
                         var lastItemNumber = FindLargestItemNumber();
                         lastItemNumber++;
-                        grd[grd.Row, "Item No"] = lastItemNumber.ToString();
+                        grd[grd.Row, "Item"] = lastItemNumber.ToString();
                     }
 
-                    grd.Select(grd.Row + 1, grd.Cols["Dept"].Index);
+                    grd.Select(grd.Row + 1, grd.Cols["Department"].Index);
                 }
                 else
                 {
@@ -166,7 +166,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // it can be corrected.
                     MessageBox.Show("Department Not Found", "GL Credit Quick Entry", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                     grd.Focus();
-                    grd.Select(grd.Row, grd.Cols["Dept"].Index);
+                    grd.Select(grd.Row, grd.Cols["Department"].Index);
                 }
             }
         }
@@ -186,7 +186,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 grd[grd.Row, "DeptRefID"] = dept.departmentID;
                 grd[grd.Row, "DeptTextID"] = dept.id;
-                grd.Select(grd.Row + 1, grd.Cols["Dept"].Index);
+                grd.Select(grd.Row + 1, grd.Cols["Department"].Index);
             }
         }
 
@@ -319,15 +319,15 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // item number and the cursor moves on to the next row.
                 if (depts.Count == 0)
                 {
-                    var itemNumber = grd.GetData(grd.Row, "Item No");
+                    var itemNumber = grd.GetData(grd.Row, "Item");
 
                     if (itemNumber == null)
                     {
                         var lastItemNumber = FindLargestItemNumber();
                         lastItemNumber++;
-                        grd[grd.Row, "Item No"] = lastItemNumber.ToString();
+                        grd[grd.Row, "Item"] = lastItemNumber.ToString();
                     }
-                    grd.Select(grd.Row + 1, grd.Cols["Dept"].Index);
+                    grd.Select(grd.Row + 1, grd.Cols["Department"].Index);
                 }
                 else
                     grd.Select(grd.Row, grd.Cols["Department"].Index);
@@ -410,7 +410,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (!bIsNumeric)
             {
                 MessageBox.Show("Account Number must be numeric", "GL Credit Quick Entry", MessageBoxButtons.OK, MessageBoxIcon.Hand);
-                grd.Select(grd.Row, grd.Cols["Account Number"].Index);
+                grd.Select(grd.Row, grd.Cols["AccountNumber"].Index);
             }
             else
             {
@@ -461,13 +461,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                         else
                         {
                             grd[grd.Row, "AcctNumberRefID"] = String.Empty;
-                            grd.Select(grd.Row, grd.Cols["Account Number"].Index);
+                            grd.Select(grd.Row, grd.Cols["AccountNumber"].Index);
                         }
                     }
                     else
                     {
                         grd[grd.Row, "AcctNumberRefID"] = String.Empty;
-                        grd.Select(grd.Row, grd.Cols["Account Number"].Index);
+                        grd.Select(grd.Row, grd.Cols["AccountNumber"].Index);
                     }
                 }
             }
@@ -482,9 +482,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             coa = coasCash.Find(delegate(ChartOfAccountsTable m)
             {
-                // The lookup uses the name combo's selected value, which holds the account number;
+                // The lookup uses the number combo's selected value, the account number;
                 // Single.Parse throws if nothing is selected.
-                return m.accountNumber == Single.Parse(this.cmbCashAccountName.SelectedValue.ToString());
+                return m.accountNumber == Single.Parse(this.cmbCashAccountNumber.SelectedValue.ToString());
             });
 
             if (coa != null)

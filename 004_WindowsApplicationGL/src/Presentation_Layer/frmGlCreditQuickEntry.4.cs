@@ -195,7 +195,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 			{
 				VendorIdColHandler(grdCredit, cmbVendorId.Text, true);
 			}
-			else if(grdCredit.Col == grdCredit.Cols["VendorDescription"].Index)
+			else if(grdCredit.Col == grdCredit.Cols["VendorDesc"].Index)
 			{
 				vendorDescriptionColHandler(grdCredit, cmbVendorDescription.Text);
 			}

@@ -209,10 +209,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             LedgerDetailsTable ldDetailsCredit = null;
             ldDetailsCredit = new LedgerDetailsTable();
-            // The cash account is the first account whose type contains the cash account type,
-            // compared without case or surrounding spaces; if none matches, idAccount keeps its
-            // default.
-            ChartOfAccountsTable coaTable = coasCash.Find(pr => pr.accountType.ToString() == ApplicationVariables.ACCOUNT_TYPE_CASH);
+            // The cash line goes to the cash account chosen on the screen (isCmbCashAccountNumberInvalid
+            // has found it in coasCash).
+            ChartOfAccountsTable coaTable = coasCash.Find(pr => pr.accountNumber.ToString() == cmbCashAccountNumber.Text);
 
 
             if (coaTable != null)
@@ -494,11 +493,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 else
                 {
 
-                    // The fiscal year starts the month after the year-end close month. A December
-                    // close gives 13, which this check does not catch; only a November close (12)
-                    // wraps to January.
+                    // The fiscal year starts the month after the year-end close month; a December
+                    // close (13) wraps to January.
                     int month = glYearEndClose.date.Value.Month + 1;
-                    if (month == 12)
+                    if (month == 13)
                         month = 1;
 
                     // Start of the fiscal year before the close date's year, e.g. a close on

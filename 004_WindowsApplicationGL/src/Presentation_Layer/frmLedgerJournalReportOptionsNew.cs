@@ -104,7 +104,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             
             cmbDept.ValueMember   = "departmentID";
-            cmbDept.DisplayMember = "departmentName";
+            cmbDept.DisplayMember = "departmentID";
             cmbDept.ColumnHeaders = false;
 
             cmbDept.ExtendRightColumn = true;

@@ -93,7 +93,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDept.Splits[0].DisplayColumns[VariousMethodsAndFunctions.Attributes.ID].Visible = false;
             cmbDept.Splits[0].DisplayColumns[VariousMethodsAndFunctions.Attributes.COLUMN_1].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Left;
             cmbDept.ValueMember = VariousMethodsAndFunctions.Attributes.DEPARTMENT_ID;
-            cmbDept.DisplayMember = VariousMethodsAndFunctions.Attributes.DEPARTMENT_NAME;
+            cmbDept.DisplayMember = VariousMethodsAndFunctions.Attributes.DEPARTMENT_ID;
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
 

@@ -33,7 +33,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         /// <summary>
         /// One row for each row of the current statement, with the amount of the row of the same
-        /// account (or the same caption) in the prior year's statement as the second column.
+        /// account (or the same caption, "Cash as of" with the prior date) in the prior year's
+        /// statement as the second column. A statement row holds its figure in col1 (detail
+        /// lines) or col2 (totals), never in both.
         /// </summary>
         private List<ReportCashFlowStatementComparativeTable> buildDataForComparativeReport(ReportOptions options, ReportOptions priorOptions,
             List<ReportCashFlowStamentTable> current, List<ReportCashFlowStamentTable> prior)
@@ -44,7 +46,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 ReportCashFlowStamentTable entry = current[i];
                 ReportCashFlowStamentTable before = i < prior.Count && prior[i].accountName == entry.accountName ? prior[i]
-                    : prior.Find(p => p.accountName == entry.accountName && p.accountNumber == entry.accountNumber);
+                    : prior.Find(p => p.accountName == entry.accountName.Replace(options.endDate.Value.ToString("MM/dd/yyyy"), priorOptions.endDate.Value.ToString("MM/dd/yyyy")) && p.accountNumber == entry.accountNumber);
                 ReportCashFlowStatementComparativeTable row = new ReportCashFlowStatementComparativeTable();
                 row.accountNumber = entry.accountNumber;
                 row.accountName = entry.accountName;
@@ -56,12 +58,12 @@ namespace WindowsApplication_GL.Presentation_Layer
                 row.asOfDate = "As of " + options.endDate.Value.ToString("MM/dd/yyyy") + " and " + priorOptions.endDate.Value.ToString("MM/dd/yyyy");
                 row.col1DateStr = options.endDate.Value.ToString("MM/dd/yyyy");
                 row.col2DateStr = priorOptions.endDate.Value.ToString("MM/dd/yyyy");
-                row.col1AccountAmount = entry.col1AccountAmount;
-                row.col1AccountAmountStr = entry.col1AccountAmountStr;
+                row.col1AccountAmount = entry.col1AccountAmount + entry.col2AccountAmount;
+                row.col1AccountAmountStr = entry.col1AccountAmountStr + entry.col2AccountAmountStr;
                 if (before != null)
                 {
-                    row.col2AccountAmount = before.col1AccountAmount;
-                    row.col2AccountAmountStr = before.col1AccountAmountStr;
+                    row.col2AccountAmount = before.col1AccountAmount + before.col2AccountAmount;
+                    row.col2AccountAmountStr = before.col1AccountAmountStr + before.col2AccountAmountStr;
                 }
                 row.reportName = "Comparative Statement of Cash Flows";
                 row.dateAndTime = dateAndTime;

@@ -239,7 +239,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
             cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.General;
             cmbDept.ValueMember = "departmentID";
-            cmbDept.DisplayMember = "departmentName";
+            cmbDept.DisplayMember = "departmentID";
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
 

@@ -216,8 +216,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 return;
 
             // Added only when real departments exist. The "Main Departments" entry at index 0 has
-            // departmentID "-1", and GetIdDept and getIdDept recognise it by its display text, not
-            // by this id.
+            // departmentID "-1", the code the combo shows; GetIdDept finds it as a row of id 0, the
+            // department the main budgets are kept under.
             mdt = new MainDepartmentsTable();
             mdt.departmentID = "-1";
             mdt.departmentName = "Main Departments";
@@ -227,7 +227,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDept.Splits[0].DisplayColumns["departmentID"].Visible = false;
             cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             cmbDept.ValueMember = "departmentID";
-            cmbDept.DisplayMember = "departmentName";
+            cmbDept.DisplayMember = "departmentID";
 
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;

@@ -167,7 +167,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
             cmbDept.Splits[0].DisplayColumns["departmentID"].Style.HorizontalAlignment = AlignHorzEnum.General;
             cmbDept.ValueMember = "departmentID";
-            cmbDept.DisplayMember = "departmentName";
+            cmbDept.DisplayMember = "departmentID";
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
 
