@@ -162,8 +162,9 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub RecurringCharges_Add_SavesTheChargeAndItsLine()
+    Public Sub RecurringCharges_Add_SavesTheChargeAndItsLines_TaxingOnlyTheTaxableItem()
         Dim id = co.AddCustomer("C100", "Acme Corp")
+        Dim shown As String = Nothing
         co.Driving(Sub() co.Press(co.Main.rbtnRecurringCharges),
                    Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
                    Company.On(Of AR_RecurringCharges)(Sub(f)
@@ -171,18 +172,27 @@ Public Class JobTests
                                                           Company.Pick(f.cmbCustomerCode, "C100")
                                                           Company.Type(f.fgRecChargesDetails, 1, 0, "2")
                                                           Company.Type(f.fgRecChargesDetails, 1, 1, "WIDGET")
+                                                          shown = f.txtSubtotal.Text & " " & f.txtSalesTax.Text
+                                                          ' The line menu's Create Line.
+                                                          f.fgRecChargesDetails.Rows.Add()
+                                                          Company.Type(f.fgRecChargesDetails, 2, 0, "3")
+                                                          Company.Type(f.fgRecChargesDetails, 2, 1, "SVC")
                                                           f.btnSave.PerformClick()
                                                       End Sub),
                    Closing(Of AR_ActivitiesForm)())
         Assert.Empty(co.Messages)
+        Assert.Equal("54.00 4.00", shown)
         Using db = co.Db()
             Dim charge = db.AR_RecurringChargesInfo.Single()
             Assert.Equal(id, charge.CustomerID)
             Assert.Equal("Monthly service", charge.RecurringDescription)
-            Dim line = db.AR_RecurringChargesDetails.Single()
-            Assert.Equal(charge.Id, line.RecurringChargesID)
-            Assert.Equal(1L, line.SalesItemID)
-            Assert.Equal(50D, CDec(line.Amount))
+            Assert.Equal(4D, CDec(charge.TaxSalesAmount))
+            Assert.Equal(174D, CDec(charge.TotalAmount))
+            Dim lines = db.AR_RecurringChargesDetails.OrderBy(Function(l) l.Id).ToList
+            Assert.All(lines, Sub(l) Assert.Equal(charge.Id, l.RecurringChargesID))
+            Assert.Equal({1L, 2L}, lines.Select(Function(l) l.SalesItemID.Value).ToArray)
+            Assert.Equal({50D, 120D}, lines.Select(Function(l) CDec(l.Amount)).ToArray)
+            Assert.Equal({"1", "1"}, lines.Select(Function(l) l.EntryType).ToArray)
         End Using
     End Sub
 
@@ -208,6 +218,56 @@ Public Class JobTests
             Assert.Equal("1", inv.AR_InvoiceDetails.Single().EntryType)
             Assert.Equal(54D, CDec(db.AR_Customers.Single().CurrentBalance))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Invoices_Delete_RemovesTheTickedInvoiceOnly()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today.AddDays(-1), 80D)
+        co.AddInvoice(id, "1002", Today, 30D)
+        Dim caption As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.rbtnInvoices),
+                   Company.On(Of AR_InvoiceActivitiesForm)(Sub(f)
+                                                               Dim grid = f.fgInvoices
+                                                               caption = grid.Cols(3).Caption
+                                                               Check(grid, Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Single(Function(r) grid.GetDataDisplay(r, 3) = "1002"), 2)
+                                                               f.btnDelete.PerformClick()
+                                                           End Sub),
+                   Closing(Of AR_InvoiceActivitiesForm)())
+        Assert.Equal(2, co.Messages.Count)
+        Assert.Equal("เลขที่ใบแจ้งหนี้", caption)
+        Using db = co.Db()
+            Assert.Equal("1001", db.AR_Invoices.Single().InvoiceNumber)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaymentList_ShowsAUsedUnpostedPaymentUnderItsCaptions_AndOpensItForUpdate()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        Using db = co.Db()
+            db.AR_Payments.InsertOnSubmit(New AR_Payments With {.CustomerID = id, .PaymentAmount = 80D, .PaymentDate = Today, .PaymentCheckNumber = "777", .PaymentUsed = True, .GLPosted = False})
+            db.SubmitChanges()
+        End Using
+        Dim shown As New List(Of String)
+        Dim status As AME_Status = AME_Status._View
+        co.Driving(Sub() co.Press(co.Main.rbtnPayments),
+                   Company.On(Of AR_PaymentActivitiesForm)(Sub(f)
+                                                               f.rbShowAll.Checked = True
+                                                               Dim grid = f.fgrPayments
+                                                               Dim row = grid.Rows.Count - 1
+                                                               For c = 7 To 8
+                                                                   shown.Add(grid.Cols(c).Caption & " " & grid.GetDataDisplay(row, c))
+                                                               Next
+                                                               grid.Select(row, 2)
+                                                               f.btnViewApply.PerformClick()
+                                                           End Sub),
+                   Company.On(Of AR_Payment)(Sub(f)
+                                                 status = f.m_MyStatus
+                                                 f.Close()
+                                             End Sub),
+                   Closing(Of AR_PaymentActivitiesForm)())
+        Assert.Equal({"Payment Used YES", "GL Posted NO"}, shown.ToArray)
+        Assert.NotEqual(AME_Status._View, status)
     End Sub
 
     <Fact>
