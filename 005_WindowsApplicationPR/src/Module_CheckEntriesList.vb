@@ -4,7 +4,12 @@ Imports C1.Win
 Module Module_CheckEntriesList
 
     ''' <summary>
-    ''' get Entries for Fls report
+    ''' get Entries for Fls report: the payroll checks (wage checks, not void) of the dates, read
+    ''' from the company's check register, one grid row each: 1 the check's Id (what change, delete
+    ''' and void act on), 2 the employee's name, 3 the check number, 4 the employee ID, 5 "ATF" for
+    ''' a check entered after the fact, 6 the gross pay, 7 the net pay. A check is listed when one
+    ''' of its pay lines is of the state (and, when chosen, of the pay type and of the department:
+    ''' 0 or 1 means any), and its employee is the one chosen, or else of the kind chosen.
     ''' </summary>
     Friend Sub GetPayrollEntries(ByRef fg As C1FlexGrid.C1FlexGrid, datFirstDay As Date, datLastDay As Date,
                         strEmployeeID As String, strState As String, lnDepartment As Long, lnTypeOfPay As Long,
@@ -15,147 +20,38 @@ Module Module_CheckEntriesList
         fg.Clear(C1FlexGrid.ClearFlags.UserData)
         fg.Rows.Count = 1
 
-        ' ============================================================================
-        '
-        ' QUERY ALL RECORDS FOR EMPLOYEE(S)
-        '
-        ' ============================================================================
-        Dim rwIsEmployeeRecord As DataRow()
-        Dim strPayrollID As String = String.Empty
-
-        Dim strFilter As String = String.Empty
-
-        Dim datPayDate As Date = CDate("12:00:00 AM " + datLastDay.ToShortDateString + " 00:00")
-        ' A pay type of 0 means any pay type. A department of 0 or 1 means any department. The
-        ' state is always filtered, with single quotes doubled for the literal.
-        If lnTypeOfPay <> 0 Then
-            If lnDepartment > 1 Then
-                strFilter = " (PayCheckDate >= '" + datFirstDay.ToShortDateString + "' AND PayCheckDate <= '" + datPayDate + "') AND State = '" + Replace(strState, "'", "''") + "' AND PayrollType = " +
-                            CStr(lnTypeOfPay) + " AND EmployeeDepartment = " + CStr(lnDepartment) + " AND Void = 'False' "
-            Else
-                strFilter = " (PayCheckDate >= '" + datFirstDay.ToShortDateString + "' AND PayCheckDate <= '" + datPayDate + "') AND State = '" + Replace(strState, "'", "''") + "' AND PayrollType = " +
-                            CStr(lnTypeOfPay) + " AND Void = 'False' "
-            End If
-        Else
-            If lnDepartment > 1 Then
-                strFilter = " (PayCheckDate >= '" + datFirstDay.ToShortDateString + "' AND PayCheckDate <= '" + datPayDate + "') AND State = '" + Replace(strState, "'", "''") + "' AND EmployeeDepartment = " +
-                            CStr(lnDepartment) + " AND Void = 'False' "
-            Else
-                strFilter = " (PayCheckDate >= '" + datFirstDay.ToShortDateString + "' AND PayCheckDate <= '" + datPayDate + "') AND State = '" + Replace(strState, "'", "''") + "' AND Void = 'False' "
-            End If
-        End If
-
-        ' These check headers are looked up again below, but only when a pay type or department
-        ' filter is set.
-        Dim dtPayrollChecks As DataTable = QueryDatabaseForTable(COMPANY_NAME, strFilter)
-        ' ============================================================================
-        ' CHECK FOR EMPLOYEE SELECTION
-        ' ============================================================================
-        If strEmployeeID.Length = 0 Then
-            ' An employee ID takes priority over the employee type. With neither, every entry that
-            ' is not void is read.
-            Select Case strTypeOfEmployee.Length > 0
-                Case True
-                    Dim datPayrollTypes As New List(Of String)(New String() {EMPLOYEES, LABOR, SUBCO, VENDORS})
-                    ' The list position is the PayrollType code, e.g. LABOR gives 1 and VENDORS
-                    ' gives 3. A type not in the list gives -1.
-                    Dim index = datPayrollTypes.FindIndex(Function(value) value = strTypeOfEmployee)
-                    strFilter = "PayrollType = " & CStr(index) & " AND Void = 'False' "
-                Case False
-                    strFilter = "Void = 'False' "
-            End Select
-        Else
-            strFilter = "EmployeeID = '" & Replace(strEmployeeID, "'", "''") & "' AND Void = 'False' "
-        End If
-
-        ' ============================================================================
-        '
-        ' QUERY ALL RECORDS FOR EMPLOYEE(S)
-        '
-        ' ============================================================================
-        Dim rwDataRows As DataRow()
-        Dim strEntryKey As String = ""
-
-        ' Entries matching the employee or type selection. Each check row below is kept only if
-        ' its EntryKey is found here.
-        Dim dtEntries As DataTable = QueryDatabaseForTable(PAYROLL_ENTRIES, strFilter)
-
-        Dim blnDisplayRecord As Boolean = True
-        Dim strThisWeeksWork As String = String.Empty
-
-        Dim decTotalHours As Decimal = 0
-        Dim decTotalTaxHours As Decimal = 0
-        Dim decAmount As Decimal = 0
-
-        ' ============================================================================
-        '
-        ' READ ALL RECORDS FROM PAYROLL CHECK SUBTABLE
-        '
-        ' ============================================================================
-        strFilter = "PayCheckDate >= '" + datFirstDay.ToShortDateString + "' AND PayCheckDate <= '" + datPayDate + "'"
-
-        Using sqlConn As New SqlCeConnection(Utility.g_strConnectionString)
-            Using sqlCmd As New SqlCeCommand(strFilter, sqlConn)
-                sqlConn.Open()
-                Try
-                    Using rdr As SqlCeDataReader = sqlCmd.ExecuteReader()
-                        While rdr.Read()
-                            strEntryKey = "EntryKey = " + rdr.Item("EntryKey").ToString()
-                            rwDataRows = dtEntries.Select(strEntryKey)
-
-                            ' Check rows with no matching entry are skipped, which applies the
-                            ' employee and type selection in memory.
-                            If rwDataRows.Length <> 0 Then
-                                ' The payroll ID is the first column of the first matching entry.
-                                strPayrollID = rwDataRows(0).Item(0) & ""
-                                blnDisplayRecord = True
-                                ' When neither filter is set, dtPayrollChecks is not consulted and
-                                ' every matched entry is shown.
-                                If lnTypeOfPay <> 0 Or lnDepartment > 1 Then
-                                    strEntryKey = "PayrollCheckKey = " + rdr.Item("PayrollCheckKey").ToString()
-                                    rwIsEmployeeRecord = dtPayrollChecks.Select(strEntryKey, "PayCheckDate")
-
-                                    If rwIsEmployeeRecord.Length = 0 Then
-                                        blnDisplayRecord = False
-                                    End If
-                                End If
-
-                                If blnDisplayRecord Then
-                                    ' After Rows.Add the new row is always the last one, at
-                                    ' Rows.Count - 1.
-                                    fg.Rows.Add()
-                                    fg.Item(fg.Rows.Count - 1, 1) = rdr.Item("EntryKey")
-                                    fg.Item(fg.Rows.Count - 1, 2) = rdr.Item("Column2").ToString()
-                                    fg.Item(fg.Rows.Count - 1, 3) = rdr.Item("Column3").ToString()
-                                    fg.Item(fg.Rows.Count - 1, 4) = strPayrollID
-                                    ' Codes 0 to 3 get a label. Any other code leaves column 5
-                                    ' unset.
-                                    Select Case rdr.Item("TypeOfPayment")
-                                        Case 0
-                                            fg.Item(fg.Rows.Count - 1, 5) = ""
-                                        Case 1
-                                            fg.Item(fg.Rows.Count - 1, 5) = "Deduction"
-                                        Case 2
-                                            fg.Item(fg.Rows.Count - 1, 5) = "W. ADDITION"
-                                        Case 3
-                                            fg.Item(fg.Rows.Count - 1, 5) = "NON-W. ADD"
-                                    End Select
-                                    fg.Item(fg.Rows.Count - 1, 6) = rdr.Item("GrossAmount")
-                                    fg.Item(fg.Rows.Count - 1, 7) = rdr.Item("NetAmount")
-                                End If
-                            End If
-                        End While
-                    End Using
-                Catch e As Exception
-                    ' On an error the message is shown and the rows added so far stay in the grid.
-                    MsgBox(e.Message)
-                Finally
-                    ' Closing here runs before the Using blocks dispose the command and
-                    ' connection.
-                    sqlConn.Close()
-                End Try
+        Dim datPayDate As Date = datLastDay.Date.AddDays(1)
+        ' The list position of the employee kind is PR_EmployeeInfo.EmpType; none chosen gives -1.
+        Dim intEmpType As Integer = CType(listEmploeeType, List(Of String)).IndexOf(strTypeOfEmployee)
+        Try
+            Using db As New MyDatabaseContext(g_strConnectionString)
+                Dim checks = (From c In db.Main_CheckRegister
+                              Where c.CheckDate >= datFirstDay.Date And c.CheckDate < datPayDate And c.CheckType = CheckTypeEnum.Wages
+                              Order By c.CheckDate, c.CheckNumber
+                              Select c).ToList
+                For Each c In checks
+                    If c.CheckVoid.GetValueOrDefault OrElse c.PR_EmployeeInfo Is Nothing Then Continue For
+                    If strEmployeeID.Length > 0 Then
+                        If c.PR_EmployeeInfo.EmpID <> strEmployeeID Then Continue For
+                    ElseIf intEmpType >= 0 AndAlso c.PR_EmployeeInfo.EmpType.GetValueOrDefault <> intEmpType Then
+                        Continue For
+                    End If
+                    If Not c.PR_PayInformation.Any(Function(l) IsSameState(l.StateCode, strState) AndAlso (lnTypeOfPay = 0 OrElse l.IdDescription = lnTypeOfPay) AndAlso
+                                                   (lnDepartment <= 1 OrElse l.DeptID = lnDepartment)) Then Continue For
+                    fg.Rows.Add()
+                    fg.Item(fg.Rows.Count - 1, 1) = c.Id
+                    fg.Item(fg.Rows.Count - 1, 2) = c.PR_EmployeeInfo.LName & ", " & c.PR_EmployeeInfo.FName
+                    fg.Item(fg.Rows.Count - 1, 3) = c.CheckNumber & ""
+                    fg.Item(fg.Rows.Count - 1, 4) = c.PR_EmployeeInfo.EmpID
+                    fg.Item(fg.Rows.Count - 1, 5) = If(c.PrEntryMethod.GetValueOrDefault = PR_TypeEntries._ATF, "ATF", "")
+                    fg.Item(fg.Rows.Count - 1, 6) = c.PR_PayInformation.Where(Function(l) l.PayType.GetValueOrDefault).Sum(Function(l) l.TotalAmount.GetValueOrDefault)
+                    fg.Item(fg.Rows.Count - 1, 7) = c.CheckTotalAmount.GetValueOrDefault
+                Next
             End Using
-        End Using
+        Catch e As Exception
+            ' On an error the message is shown and the rows added so far stay in the grid.
+            MsgBox(e.Message)
+        End Try
     End Sub
     ''' <summary>
     ''' get payroll entries for Check Entries List

@@ -126,7 +126,7 @@ Partial Module Module_Main
         If Not lists Is Nothing Then
             ' Binding enumerates the query, which is when it runs.
             cmbBox.DataSource = lists.AsQueryable
-            cmbBox.DisplayMember = "Description"
+            cmbBox.DisplayMember = "DepartmentName"
             cmbBox.ValueMember = "Id"
         End If
     End Sub

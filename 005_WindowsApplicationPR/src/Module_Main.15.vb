@@ -40,8 +40,11 @@ Partial Module Module_Main
 			' Tracking is switched off before the first query because LINQ to SQL rejects the
 			' change once a query has run. These lookups only read.
 			_myDB.ObjectTrackingEnabled = False
+			' A state is kept under its postal code; a name asked for (the state tab's) is read
+			' under its code too.
+			Dim strCode As String = GetStateCode(strState)
 			myState = (From C In _myDB.PR_StateID
-					   Where C.StateCode.Equals(strState)
+					   Where C.StateCode.Equals(strState) Or C.StateCode.Equals(strCode)
 					   Select C).FirstOrDefault
 			If myState IsNot Nothing Then
 				Select Case StateType
@@ -88,8 +91,11 @@ Partial Module Module_Main
 			_myDB.ObjectTrackingEnabled = False
 			' If several rows match, FirstOrDefault has no ordering, so whichever one the database
 			' returns first is used.
+			' The rates screen keeps a state's rates under its postal code; a name asked for (the
+			' state tab's) is read under its code too.
+			Dim strCode As String = GetStateCode(strState)
 			myInfo = (From C In _myDB.PR_StateTaxes
-					  Where C.State.Equals(strState) _
+					  Where (C.State.Equals(strState) Or C.State.Equals(strCode)) _
 					  And C.Year.Equals(strYear) _
 					  And C.PosID.Equals(intPos)
 					  Select C).FirstOrDefault
@@ -111,8 +117,9 @@ Partial Module Module_Main
 		Try
 
 			' The minimum wage sits in PR_StateTaxes under a PosID that differs by state, and any
-			' state not listed reads PosID 4. Names must match the stored State value exactly.
-			Select Case strState
+			' state not listed reads PosID 4. A state given by its postal code (the entries') is
+			' placed by its name.
+			Select Case GetStateName(strState)
 				Case "California", "Connecticut"
 					_intPos = 2
 
@@ -137,8 +144,9 @@ Partial Module Module_Main
 
 			_myDB = New MyDatabaseContext(g_strConnectionString)
 			_myDB.ObjectTrackingEnabled = False
+			Dim strCode As String = GetStateCode(strState)
 			myInfo = (From C In _myDB.PR_StateTaxes
-					  Where C.State.Equals(strState) _
+					  Where (C.State.Equals(strState) Or C.State.Equals(strCode)) _
 					  And C.Year.Equals(strYear) _
 					  And C.PosID.Equals(_intPos)
 					  Select C).FirstOrDefault

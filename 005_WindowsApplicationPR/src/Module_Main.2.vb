@@ -198,11 +198,12 @@ Partial Module Module_Main
     End Sub
     Friend Sub GetCustomerStatesList(ByRef cmbBox As ComboBox)
         ' Entries are split on commas without trimming, so any spaces in g_strCustomerStates show
-        ' in the list.
+        ' in the list. Each state is listed by its postal code, the form the employees', pay
+        ' lines' and rates' state takes (a state given by its name is turned into its code).
         Dim arrStates As String() = g_strCustomerStates.Split(CType(",", Char))
         cmbBox.Items.Clear()
         For idx As Integer = 0 To arrStates.Count - 1
-            cmbBox.Items.Add(arrStates(idx))
+            cmbBox.Items.Add(GetStateCode(arrStates(idx)))
         Next
     End Sub
 

@@ -75,7 +75,9 @@ Partial Module Module_Main
 
         ' There is no Order By, so when several rows match, the database decides which one
         ' FirstOrDefault returns.
-        Dim preStateTaxes = myContext.PR_StateTaxes.Where(Function(x) x.PosID = intPos And x.State = strState And x.Year.Equals(intYear)).FirstOrDefault
+        ' The rates are kept under the state's postal code; a name asked for is read under its code too.
+        Dim strCode As String = GetStateCode(strState)
+        Dim preStateTaxes = myContext.PR_StateTaxes.Where(Function(x) x.PosID = intPos And (x.State = strState Or x.State = strCode) And x.Year.Equals(intYear)).FirstOrDefault
 
         If preStateTaxes IsNot Nothing Then
             result = CDec(preStateTaxes.Rate)

@@ -135,7 +135,7 @@ Module Module_NJ
     ''' when their row is missing.
     ''' </summary>
     Friend Sub GetStateRatesFor_NJ927(ByVal intYear As Integer, ByRef dblLimitSUI As Decimal, ByRef dblLimitSDI As Decimal, ByRef dblSUIRate As Decimal, ByRef dblEmployerSDIRate As Decimal, ByRef dblWorkerSDIRate As Decimal, ByRef dblAuxRate As Decimal, ByRef intDIPlan As Integer)
-        Dim strCommand As String = "Select * From StateTaxes Where State = " & Chr(34) & "NJ" & Chr(34) & " And [Year] = " & intYear & " Order by PosID Asc"
+        Dim strCommand As String = "Select * From PR_StateTaxes Where State = 'NJ' And [Year] = " & intYear & " Order by PosID Asc"
         Using cnString As New SqlCeConnection(g_strConnectionString)
             Using cmDB As New SqlCeCommand(strCommand, cnString)
                 Try

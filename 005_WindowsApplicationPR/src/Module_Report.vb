@@ -544,6 +544,68 @@ Partial Module Module_Report
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Check register (index 73). Parameters: "from|to" (PR_CheckRegisterInformaton). The wage
+    ''' checks (type 2, paid to their employee) and tax deposit checks (type 3, to their payee) of
+    ''' the dates in date and number order, a void check marked and left out of the total.
+    ''' </summary>
+    Friend Sub PrintCheckRegisterReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = (strParameters & "|").Split("|"c)
+        Dim datFrom As Date = CDate(p(0)), datTo As Date = CDate(p(1))
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim checks = (From c In db.Main_CheckRegister
+                          Where c.CheckDate >= datFrom And c.CheckDate <= datTo And (c.CheckType = CheckTypeEnum.Wages Or c.CheckType = CheckTypeEnum.TaxDeposit)
+                          Order By c.CheckDate, c.CheckNumber).ToList
+            Dim rows As New List(Of String())
+            Dim decTotal As Decimal = 0
+            For Each c In checks
+                Dim blnVoid As Boolean = c.CheckVoid.GetValueOrDefault
+                Dim strPayee As String = If(c.PR_EmployeeInfo Is Nothing, c.PayTo & "", c.PR_EmployeeInfo.LName & ", " & c.PR_EmployeeInfo.FName)
+                rows.Add({CDate(c.CheckDate).ToShortDateString, c.CheckNumber & "", If(c.PR_EmployeeInfo Is Nothing, "", c.PR_EmployeeInfo.EmpID), strPayee,
+                          If(blnVoid, "VOID", ReportAmount(c.CheckTotalAmount.GetValueOrDefault))})
+                If Not blnVoid Then decTotal += c.CheckTotalAmount.GetValueOrDefault
+            Next
+            rows.Add({"Total", rows.Count & " Checks", "", "", ReportAmount(decTotal)})
+            AddReportTable(doc, {"Check Date", "Check Number", "Employee ID", "Pay To", "Amount"}, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Overtime compensation report (index 106). Parameters: "from - to; Location = state"
+    ''' (PR_OvertimeCompensation). Each employee paid in the dates and state (the pay lines' work
+    ''' state): the regular, overtime and double time hours and wages of the wage checks not void,
+    ''' then the total.
+    ''' </summary>
+    Friend Sub PrintOvertimeCompensationReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+        Dim p() As String = Split(strParameters & "; Location = ", "; Location = ")
+        Dim arrDates() As String = Split(p(0), " - ")
+        Dim db As New MyDatabaseContext(g_strConnectionString)
+        Try
+            Dim lines = ReportPayLines(db, arrDates(0), arrDates(1)).Where(Function(l) l.PayType.GetValueOrDefault AndAlso ReportLineChosen(l, "") AndAlso IsSameState(l.StateCode, p(1).Trim)).ToList
+            Dim rows As New List(Of String())
+            Dim decTotals(5) As Decimal
+            For Each emp In lines.GroupBy(Function(l) l.Main_CheckRegister.IdEmployee).OrderBy(Function(g) ReportSortKey(g.First.Main_CheckRegister.PR_EmployeeInfo, "1"))
+                Dim ee As PR_EmployeeInfo = emp.First.Main_CheckRegister.PR_EmployeeInfo
+                Dim amounts() As Decimal = {emp.Sum(Function(l) l.RegHours.GetValueOrDefault), emp.Sum(Function(l) l.RegAmount.GetValueOrDefault),
+                                            emp.Sum(Function(l) l.OTHours.GetValueOrDefault), emp.Sum(Function(l) l.OTAmount.GetValueOrDefault),
+                                            emp.Sum(Function(l) l.DTHours.GetValueOrDefault), emp.Sum(Function(l) l.DTAmount.GetValueOrDefault)}
+                rows.Add({ee.EmpID, ee.LName & ", " & ee.FName, ConvertMinutesToRateHours(amounts(0)), ReportAmount(amounts(1)), ConvertMinutesToRateHours(amounts(2)),
+                          ReportAmount(amounts(3)), ConvertMinutesToRateHours(amounts(4)), ReportAmount(amounts(5))})
+                For i As Integer = 0 To 5
+                    decTotals(i) += amounts(i)
+                Next
+            Next
+            rows.Add({"Total", rows.Count & " Employees", ConvertMinutesToRateHours(decTotals(0)), ReportAmount(decTotals(1)), ConvertMinutesToRateHours(decTotals(2)),
+                      ReportAmount(decTotals(3)), ConvertMinutesToRateHours(decTotals(4)), ReportAmount(decTotals(5))})
+            AddReportTable(doc, {"Employee ID", "Employee Name", "Regular Hours", "Regular Wages", "Overtime Hours", "Overtime Wages", "Double Time Hours", "Double Time Wages"}, rows)
+        Catch ex As Exception
+            MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        End Try
+    End Sub
+
 #End Region
 
 

@@ -108,4 +108,10 @@ Partial Module Module_Calculation
         Return If(strState IsNot Nothing AndAlso m_StateCodes.TryGetValue(strState, strCode), strCode, strState)
     End Function
 
+    ''' <summary>The name of a state given by its postal code ("NV" gives "Nevada"); a name or another value comes back as it is.</summary>
+    Friend Function GetStateName(ByVal strState As String) As String
+        Dim name = m_StateCodes.FirstOrDefault(Function(s) String.Equals(s.Value, strState, StringComparison.OrdinalIgnoreCase)).Key
+        Return If(name, strState)
+    End Function
+
 End Module

@@ -45,7 +45,6 @@ Partial Class PR_DirectDepositACHFile
                     For intCounter = 0 To vDAD_SAC.Count - 1
                         vDAD_CHA = vDAD_SAC(intCounter)
 
-                        If vDAD_CHA.Savings Then
                             ' Accounts beyond the second produce no line.
                             If intCounter > 1 Then
                             Else
@@ -174,7 +173,6 @@ Partial Class PR_DirectDepositACHFile
 
                                 End If
                             End If
-                        End If
                     Next
                 End If
             Next

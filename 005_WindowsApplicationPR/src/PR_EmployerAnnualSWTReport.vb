@@ -26,9 +26,10 @@ Partial Class PR_EmployerAnnualSWTReport
             strHeader = Me.ComboBox1.Text & " - " & Me.ComboBox2.Text
             ' Month rows make the count 13 or more once RetrieveInfomation has run. The "No data"
             ' text appears only when the grid still has just its header row. Row 1 holds the grand
-            ' totals only when subtotals were added; otherwise it is January.
+            ' totals only when subtotals were added; otherwise it is January, whose empty cells
+            ' read as empty text.
             If Me.C1FlexGrid1.Rows.Count > 2 Then
-                strHeader = strHeader & " - Quarter: " & Me.C1FlexGrid1(1, 2).ToString & " Due Date: " & Me.C1FlexGrid1(1, 3).ToString & " " & Me.C1FlexGrid1(1, 4).ToString
+                strHeader = strHeader & " - Quarter: " & Me.C1FlexGrid1(1, 2) & " Due Date: " & Me.C1FlexGrid1(1, 3) & " " & Me.C1FlexGrid1(1, 4)
             Else
                 strHeader = Me.ComboBox1.Text & " - " & Me.ComboBox2.Text & " - No data"
             End If

@@ -21,9 +21,9 @@ Friend Class PR_Posting_GL_Accounts
         C1FlexGrid1.Cols(2).DataMap = objDictionary
         C1FlexGrid1.Cols(3).DataMap = objDictionary
 
-        ' A department must be selected before loading, because its DepartmentID is read from
-        ' SelectedItem.
-        cmbDepartment.SelectedIndex = 0
+        ' The first department is selected before loading; with none, the accounts are those of
+        ' department 1 (the company).
+        If cmbDepartment.Items.Count > 0 Then cmbDepartment.SelectedIndex = 0
 
         ' RetrieveEntriesInfomation clears the grid down to its header, so it has to run before
         ' AuxRetrieveEntriesInfomation. Otherwise the tax-code rows appended by the second call
@@ -46,7 +46,7 @@ Friend Class PR_Posting_GL_Accounts
         Dim strSQLString As String = String.Empty
         nDepartmentID = 1
 
-        nDepartmentID = cmbDepartment.SelectedItem.DepartmentID
+        nDepartmentID = If(cmbDepartment.SelectedValue, nDepartmentID)
 
         Try
 
@@ -220,7 +220,7 @@ Friend Class PR_Posting_GL_Accounts
 
             Dim nDepartmentID As Long
             nDepartmentID = 1
-            nDepartmentID = cmbDepartment.SelectedItem.DepartmentID
+            nDepartmentID = If(cmbDepartment.SelectedValue, nDepartmentID)
             ' The department's existing mappings are deleted first, so the inserts below replace
             ' them instead of adding duplicate rows.
             Call DeleteResAccountInfo(nDepartmentID)

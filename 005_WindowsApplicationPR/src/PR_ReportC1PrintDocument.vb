@@ -23,9 +23,14 @@ Partial Friend Class PR_ReportC1PrintDocument
             If fgTemp1 IsNot Nothing Then AddGridTable(C1PrintDocument1, fgTemp1)
             If fgTemp2 IsNot Nothing Then AddGridTable(C1PrintDocument1, fgTemp2)
             ' Reports the caller hands on by index and parameters alone are drawn by their builder
-            ' to a PDF of their own: 10 new employees (from|to|state|date of birth).
+            ' to a PDF of their own: 10 new employees (from|to|state|date of birth), 9 workers'
+            ' compensation (from|to|state|department|special characters).
             Dim p() As String = (g_strReportParameters & "").Split("|"c)
             If g_ReportIndex = 10 Then PrintNewEmployeeReport(New C1.C1Pdf.C1PdfDocument, p(0), p(1), p(2), CBool(p(3)))
+            If g_ReportIndex = 9 Then PrintWorkerCompensationReport(New C1.C1Pdf.C1PdfDocument, p(0), p(1), p(3))
+            ' 73 check register (from|to) and 106 overtime compensation add their table to this document.
+            If g_ReportIndex = 73 Then PrintCheckRegisterReport(C1PrintDocument1, g_strReportParameters & "")
+            If g_ReportIndex = 106 Then PrintOvertimeCompensationReport(C1PrintDocument1, g_strReportParameters & "")
             If g_ReportIndex = 8 OrElse g_ReportIndex = 96 Then PrintPayrollJournal(C1PrintDocument1, Split(g_strReportParameters & "", g_chrFS))
             ' 71 401K, 72 Simple IRA, 74 tips credit, 75 summary and 86 earnings add their table to this document.
             If g_ReportIndex = 71 Then Print401KReport(C1PrintDocument1, g_strReportParameters & "")

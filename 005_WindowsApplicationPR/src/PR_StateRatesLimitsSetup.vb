@@ -17,6 +17,11 @@ Partial Friend Class PR_StateRatesLimitsSetup
     ''' inserts them again.
     ''' </summary>
     Dim NewStateRates As Boolean = True
+    ''' <summary>
+    ''' The state tab's state by its postal code ("CA"): the screen picks the state's table, and
+    ''' keeps its rates and IDs, under the code, the form the entries and the tax forms read.
+    ''' </summary>
+    Private ReadOnly g_strState As String = GetStateCode(Utility.g_strState)
 
     ''' <summary>
     ''' Rebuilds the grid for g_strState. Setting Rows.Count to 1 keeps only the header row, so each

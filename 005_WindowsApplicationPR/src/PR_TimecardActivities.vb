@@ -286,7 +286,8 @@ Partial Class PR_TimecardActivities
         ' Check validation
         Dim blnSuccessfullyPost As Boolean = False
         Dim m_PostStatus As Integer = 0
-        ' The key is taken before anything is inserted, and the detail rows use it as PostID.
+        ' The key is taken before anything is inserted; the detail rows use the saved card's Id
+        ' as PostID.
         Dim newID As Long = GetNextIdentityNumber(My.Settings.PR_TimeCardIDSetting)
         ' Stripping through the short date string keeps only the date part of today.
         Dim dtRecordDate As Date = CDate(Date.Today().ToShortDateString())
@@ -317,7 +318,7 @@ Partial Class PR_TimecardActivities
                 If Me.C1FlexGrid2(intRowCounter, 8) > 0 Then
                     ' Insert Time Card Details to PR_TimeCardDetails Table
                     Dim newLine As New PR_TimeCardDetails
-                    newLine.PostID = newID
+                    newLine.PostID = newMaster.Id
                     With newLine
                         .DateTimeCard = CDate(CDate(Me.C1FlexGrid2(intRowCounter, 1)).ToShortDateString())
                         If Not IsNothing(Me.C1FlexGrid2(intRowCounter, 3)) AndAlso Me.C1FlexGrid2(intRowCounter, 3).ToString().Length > 0 Then

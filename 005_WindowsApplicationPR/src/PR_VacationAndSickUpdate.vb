@@ -235,24 +235,24 @@ Friend Class PR_VacationAndSickUpdate
                         pEmpInfo = (From f In pMyDatabase.PR_VacationAndSick Where f.EmpID.Equals(lngEmpID) And f.VacationTime = False).FirstOrDefault
                     End If
                     ' With no matching record, a new one is inserted for that employee and balance
-                    ' kind.
+                    ' kind. A blank balance (shown so when it is zero) is saved as no hours.
                     If IsNothing(pEmpInfo) Then
                         pEmpStudent = New PR_VacationAndSick With {.EmpID = lngEmpID}
                         With pEmpStudent
                             .SelectedYear = 0
                             .CreateDate = Now
                             .VacationTime = RadioButton1.Checked
-                            .Value1 = ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 4).ToString)
-                            .Value2 = ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 5).ToString)
+                            .Value1 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 4), "0:00").ToString)
+                            .Value2 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 5), "0:00").ToString)
                             ' The allotment grid has no columns 6 to 8, so Value3 to Value5 are
                             ' set to 0 instead of read.
-                            .Value3 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 6).ToString), 0)
-                            .Value4 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 7).ToString), 0)
-                            .Value5 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 8).ToString), 0)
+                            .Value3 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 6), "0:00").ToString), 0)
+                            .Value4 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 7), "0:00").ToString), 0)
+                            .Value5 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 8), "0:00").ToString), 0)
                             ' Value6 exists only in the hours-worked layout. For other types, a
                             ' new record keeps its default and an existing record keeps its stored
                             ' Value6.
-                            If ComboBox1.SelectedIndex = 1 Then .Value6 = ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 9).ToString)
+                            If ComboBox1.SelectedIndex = 1 Then .Value6 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 9), "0:00").ToString)
                             .Value7 = 0
                         End With
                         pMyDatabase.PR_VacationAndSick.InsertOnSubmit(pEmpStudent)
@@ -264,12 +264,12 @@ Friend Class PR_VacationAndSickUpdate
                             .SelectedYear = 0
                             .CreateDate = Now
                             .VacationTime = RadioButton1.Checked
-                            .Value1 = ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 4).ToString)
-                            .Value2 = ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 5).ToString)
-                            .Value3 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 6).ToString), 0)
-                            .Value4 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 7).ToString), 0)
-                            .Value5 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 8).ToString), 0)
-                            If ComboBox1.SelectedIndex = 1 Then .Value6 = ConvertHoursToMinutes(C1FlexGrid1(lngCtr, 9).ToString)
+                            .Value1 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 4), "0:00").ToString)
+                            .Value2 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 5), "0:00").ToString)
+                            .Value3 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 6), "0:00").ToString), 0)
+                            .Value4 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 7), "0:00").ToString), 0)
+                            .Value5 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 8), "0:00").ToString), 0)
+                            If ComboBox1.SelectedIndex = 1 Then .Value6 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 9), "0:00").ToString)
                             .Value7 = 0
                         End With
                         pMyDatabase.SubmitChanges()
@@ -289,8 +289,8 @@ Friend Class PR_VacationAndSickUpdate
     End Sub
 
     Private Sub C1FlexGrid1_BeforeEdit(sender As Object, e As C1.Win.C1FlexGrid.RowColEventArgs) Handles C1FlexGrid1.BeforeEdit
-        ' Only columns 3 and 4 are locked; every other visible column can be edited.
-        If e.Col > 2 And e.Col < 5 Then
+        ' Only the name and employee ID (columns 2 and 3) are locked; the balances can be edited.
+        If e.Col > 1 And e.Col < 4 Then
             e.Cancel = True
         End If
     End Sub
@@ -308,10 +308,10 @@ Friend Class PR_VacationAndSickUpdate
 
 
     Private Sub C1FlexGrid1_AfterEdit(sender As Object, e As C1.Win.C1FlexGrid.RowColEventArgs) Handles C1FlexGrid1.AfterEdit
-        ' Normalizes typed hours in columns 5 and up. For example, "8" and "8:" both become
-        ' "8:00", and "8:30" is kept as it is. Text that GettingValidHoursFormat rejects is
+        ' Normalizes typed hours in the balance columns (4 and up). For example, "8" and "8:" both
+        ' become "8:00", and "8:30" is kept as it is. Text that GettingValidHoursFormat rejects is
         ' cleared.
-        If e.Col > 4 Then
+        If e.Col > 3 Then
             Dim strDecimalString As String = C1FlexGrid1(e.Row, e.Col).ToString.Trim + ""
             If strDecimalString.Length > 0 Then
                 Dim iCount As Integer = InStr(strDecimalString, ":")

@@ -9,7 +9,7 @@ Imports WindowsApplication_PR
 Public Class JobsEntryTests
     Implements IDisposable
 
-    Private ReadOnly co As New Company("PA,CA")
+    Private co As New Company("PA,CA")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -53,6 +53,84 @@ Public Class JobsEntryTests
             Assert.Equal("PA", db.PR_DeductionInformation.Single(Function(d) d.IdDescription = PR_DeductionDefault._StateWT).StateCode)
             Assert.Equal(1001, db.Main_CheckingAccounts.Single.LastCheckNumber.Value)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub StatesByName_GrossToNetAndAfterTheFactSaveTheStateLines_UnderTheRatesOfTheRatesScreen_AndTheAnnualSUIReportListsThem()
+        ' The customer's states by name, California's rates typed on the state tab's rates screen.
+        co.Dispose()
+        co = New Company("California,New York")
+        Dim lee = co.AddEmployee("E101", "Lee", "CA", 25D, 40)
+        Dim park = co.AddEmployee("E102", "Park", "CA", 18.5D, 40)
+        Using db = co.Context()
+            db.PR_StateTaxes.DeleteAllOnSubmit(db.PR_StateTaxes)
+            ' Insured for California's unemployment tax, filing single there, as the employee screen saves them.
+            For Each e In db.PR_EmployeeInfo
+                e.SUI = True
+                e.AddCode1 = "SINGLE"
+            Next
+            db.SubmitChanges()
+        End Using
+        Dim states = co.Main.c1Ribbon1.Tabs(4).Groups(0).Items.OfType(Of C1.Win.C1Ribbon.RibbonComboBox).Single
+        states.SelectedIndex = 0
+        co.Main.c1Ribbon1.Tabs(4).Groups(0).Items.OfType(Of C1.Win.C1Ribbon.RibbonNumericBox).First.Value = 2026
+        Company.Answering(Sub(f)
+                              If TypeOf f Is PR_StateRatesLimitsSetup AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim s = DirectCast(f, PR_StateRatesLimitsSetup)
+                                  Company.Type(DirectCast(s.Controls.Find("C1FlexGrid1", True).Single, C1.Win.C1FlexGrid.C1FlexGrid), 1, 4, "3.4")
+                                  Company.Later(f, s.ActOk)
+                              End If
+                          End Sub, Sub() co.Press("RibbonButton90"))
+
+        ' No California withholding table ships, so each check's calculation reports it (and withholds none).
+        Dim noTable = Sub(f As Form)
+                          If Company.Describe(f).Contains("Error in Calculate") Then f.Close()
+                      End Sub
+        Company.Answering(noTable, Sub() co.PayGrossToNet(lee))
+        Company.Answering(noTable, Sub() co.PayGrossToNet(park))
+        Company.Answering(Sub(f)
+                              If Company.AnswerYes(f) Then Return
+                              If TypeOf f Is PR_ATFEntriesNew AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim atf = DirectCast(f, PR_ATFEntriesNew)
+                                  atf.C1DateEdit1.Value = New Date(2026, 12, 18)
+                                  atf.C1FlexGrid6(0, 1) = park
+                                  atf.C1FlexGrid1.Rows.Add()
+                                  Company.Type(atf.C1FlexGrid1, 1, 0, "1")
+                                  Company.Type(atf.C1FlexGrid1, 1, 2, "500.00")
+                                  atf.ComboBox1.SelectedIndex = 1
+                                  Company.Later(f, atf.ActOk)
+                              ElseIf TypeOf f Is PR_ATFEntriesNew AndAlso co.Checks.Count = 3 Then
+                                  f.Close()
+                              End If
+                          End Sub, Sub() co.Press("ActATF"))
+
+        Using db = co.Context()
+            ' The rates are kept under the state's code, which the entries' state list holds.
+            Assert.Contains("CA 2026 1 3.4", db.PR_StateTaxes.ToList.Select(Function(r) r.State & " " & r.Year & " " & r.PosID & " " & r.Rate))
+            Assert.Equal(3, db.Main_CheckRegister.Count)
+            Assert.All(db.PR_PayInformation.ToList, Sub(l)
+                                                        Assert.Equal("CA", l.StateCode)
+                                                        Assert.Equal("CA", l.SUICode)
+                                                    End Sub)
+            Assert.All(db.PR_DeductionInformation.Where(Function(d) d.StateCode IsNot Nothing).ToList, Sub(d) Assert.Equal("CA", d.StateCode))
+        End Using
+
+        ' The employer's annual SUI report of the year and state lists both employees.
+        Dim report = Company.ReportText(Sub(f)
+                                            If TypeOf f Is PR_EmployerAnnualSUIReport AndAlso f.Tag Is Nothing Then
+                                                f.Tag = "chosen"
+                                                Dim r = DirectCast(f, PR_EmployerAnnualSUIReport)
+                                                r.ComboBox1.SelectedItem = "2026"
+                                                r.ComboBox2.SelectedItem = "CA"
+                                                Company.Later(f, r.ActOk)
+                                            ElseIf TypeOf f Is PR_EmployerAnnualSUIReport Then
+                                                f.Close()
+                                            End If
+                                        End Sub, Sub() co.Press("RibbonButton43"))
+        Assert.Contains("Lee", report)
+        Assert.Contains("Park", report)
     End Sub
 
     <Fact>

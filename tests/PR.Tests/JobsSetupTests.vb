@@ -116,7 +116,7 @@ Public Class JobsSetupTests
 
     <Fact>
     Public Sub StateRates_OfTheStateAndYearChosen_AreSaved()
-        ' The state tab picks a state's returns by its name (the state rates are kept under it).
+        ' The state tab picks a state's returns by its name; the rates and IDs are kept under its postal code.
         co.Dispose()
         co = New Company("Pennsylvania,California")
         ' The state tab's state and year.
@@ -135,10 +135,35 @@ Public Class JobsSetupTests
                               End If
                           End Sub, Sub() co.Press("RibbonButton90"))
         Using db = co.Context()
-            Dim rates = db.PR_StateTaxes.Where(Function(r) r.State = "Pennsylvania" AndAlso r.Year = 2026).ToList
-            Assert.Equal(4, rates.Count)
+            Dim rates = db.PR_StateTaxes.Where(Function(r) r.State = "PA" AndAlso r.Year = 2026).ToList
+            ' Pennsylvania's own table of five rows.
+            Assert.Equal(5, rates.Count)
             Assert.Equal(3.07D, rates.Single(Function(r) r.PosID = 1).Rate.Value)
-            Assert.Equal("1234567", db.PR_StateID.Single(Function(r) r.StateCode = "Pennsylvania").SUIID)
+            Assert.Equal("1234567", db.PR_StateID.Single(Function(r) r.StateCode = "PA").SUIID)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PostingGLAccounts_OpensWithAndWithoutDepartments()
+        ' The posting codes it lists are another version's tables (PR_ResAccountCode), whose messages are answered.
+        Dim opened As New List(Of String)
+        Dim open = Sub()
+                       Company.Answering(Sub(f)
+                                             If TypeOf f Is PR_Posting_GL_Accounts AndAlso f.Tag Is Nothing Then
+                                                 f.Tag = "seen"
+                                                 opened.Add(DirectCast(f, PR_Posting_GL_Accounts).cmbDepartment.Text)
+                                                 f.Close()
+                                             ElseIf f.GetType.Name = "MessageBoxForm" Then
+                                                 f.Close()
+                                             End If
+                                         End Sub, Sub() co.Press("RibbonButton63"))
+                   End Sub
+        open()
+        Using db = co.Context()
+            db.Main_Departments.InsertOnSubmit(New Main_Departments With {.DepartmentID = "10", .DepartmentName = "Shop"})
+            db.SubmitChanges()
+        End Using
+        open()
+        Assert.Equal({"", "Shop"}, opened)
     End Sub
 End Class

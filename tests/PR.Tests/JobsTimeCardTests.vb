@@ -19,7 +19,7 @@ Public Class JobsTimeCardTests
     End Function
 
     <Fact>
-    Public Sub TimeCard_SavesTheDayWorked_WithItsBreakAndRegularHours()
+    Public Sub TimeCard_SavesTheDayWorked_WithItsBreakAndRegularHours_UnderItsCard()
         Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
         Company.Answering(Sub(f)
                               If TypeOf f Is PR_TimecardActivities AndAlso f.Tag Is Nothing Then
@@ -50,6 +50,20 @@ Public Class JobsTimeCardTests
             Assert.Equal(30, day.BreakTime.Value)
             Assert.Equal(510, day.RegHours.Value)
             Assert.Equal(0, day.OTHours.Value)
+            ' The day belongs to the saved card, so the time card report finds it.
+            Assert.Equal(db.PR_TimeCard.Single.Id, day.PostID.Value)
         End Using
+        Dim report = Company.ReportText(Sub(f)
+                                            If TypeOf f Is PR_TimecardReport AndAlso f.Tag Is Nothing Then
+                                                f.Tag = "chosen"
+                                                Dim tc = DirectCast(f, PR_TimecardReport)
+                                                tc.c1DateEdit1.Text = "12/01/2026"
+                                                tc.C1DateEdit2.Text = "12/31/2026"
+                                                Company.Later(f, tc.ActOk)
+                                            ElseIf TypeOf f Is PR_TimecardReport Then
+                                                f.Close()
+                                            End If
+                                        End Sub, Sub() co.Press("RibbonButton60"))
+        Assert.Contains("101 | Lee, Ann | 8:30 | 0:0 | 0:0", report)
     End Sub
 End Class
