@@ -235,24 +235,24 @@ Friend Class PR_VacationAndSickUpdate
                         pEmpInfo = (From f In pMyDatabase.PR_VacationAndSick Where f.EmpID.Equals(lngEmpID) And f.VacationTime = False).FirstOrDefault
                     End If
                     ' With no matching record, a new one is inserted for that employee and balance
-                    ' kind. A blank balance (shown so when it is zero) is saved as no hours.
+                    ' kind.
                     If IsNothing(pEmpInfo) Then
                         pEmpStudent = New PR_VacationAndSick With {.EmpID = lngEmpID}
                         With pEmpStudent
                             .SelectedYear = 0
                             .CreateDate = Now
                             .VacationTime = RadioButton1.Checked
-                            .Value1 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 4), "0:00").ToString)
-                            .Value2 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 5), "0:00").ToString)
+                            .Value1 = BalanceMinutes(C1FlexGrid1(lngCtr, 4))
+                            .Value2 = BalanceMinutes(C1FlexGrid1(lngCtr, 5))
                             ' The allotment grid has no columns 6 to 8, so Value3 to Value5 are
                             ' set to 0 instead of read.
-                            .Value3 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 6), "0:00").ToString), 0)
-                            .Value4 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 7), "0:00").ToString), 0)
-                            .Value5 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 8), "0:00").ToString), 0)
+                            .Value3 = If(ComboBox1.SelectedIndex < 2, BalanceMinutes(C1FlexGrid1(lngCtr, 6)), 0)
+                            .Value4 = If(ComboBox1.SelectedIndex < 2, BalanceMinutes(C1FlexGrid1(lngCtr, 7)), 0)
+                            .Value5 = If(ComboBox1.SelectedIndex < 2, BalanceMinutes(C1FlexGrid1(lngCtr, 8)), 0)
                             ' Value6 exists only in the hours-worked layout. For other types, a
                             ' new record keeps its default and an existing record keeps its stored
                             ' Value6.
-                            If ComboBox1.SelectedIndex = 1 Then .Value6 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 9), "0:00").ToString)
+                            If ComboBox1.SelectedIndex = 1 Then .Value6 = BalanceMinutes(C1FlexGrid1(lngCtr, 9))
                             .Value7 = 0
                         End With
                         pMyDatabase.PR_VacationAndSick.InsertOnSubmit(pEmpStudent)
@@ -264,12 +264,12 @@ Friend Class PR_VacationAndSickUpdate
                             .SelectedYear = 0
                             .CreateDate = Now
                             .VacationTime = RadioButton1.Checked
-                            .Value1 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 4), "0:00").ToString)
-                            .Value2 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 5), "0:00").ToString)
-                            .Value3 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 6), "0:00").ToString), 0)
-                            .Value4 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 7), "0:00").ToString), 0)
-                            .Value5 = If(ComboBox1.SelectedIndex < 2, ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 8), "0:00").ToString), 0)
-                            If ComboBox1.SelectedIndex = 1 Then .Value6 = ConvertHoursToMinutes(If(C1FlexGrid1(lngCtr, 9), "0:00").ToString)
+                            .Value1 = BalanceMinutes(C1FlexGrid1(lngCtr, 4))
+                            .Value2 = BalanceMinutes(C1FlexGrid1(lngCtr, 5))
+                            .Value3 = If(ComboBox1.SelectedIndex < 2, BalanceMinutes(C1FlexGrid1(lngCtr, 6)), 0)
+                            .Value4 = If(ComboBox1.SelectedIndex < 2, BalanceMinutes(C1FlexGrid1(lngCtr, 7)), 0)
+                            .Value5 = If(ComboBox1.SelectedIndex < 2, BalanceMinutes(C1FlexGrid1(lngCtr, 8)), 0)
+                            If ComboBox1.SelectedIndex = 1 Then .Value6 = BalanceMinutes(C1FlexGrid1(lngCtr, 9))
                             .Value7 = 0
                         End With
                         pMyDatabase.SubmitChanges()
@@ -280,6 +280,11 @@ Friend Class PR_VacationAndSickUpdate
             MsgBox("Error saving data to database...." & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
+
+    ''' <summary>A balance cell's hours ("40:00") in minutes; a blank cell (a zero balance is shown blank) is none.</summary>
+    Private Function BalanceMinutes(ByVal value As Object) As Integer
+        Return If(String.IsNullOrEmpty(value & ""), 0, ConvertHoursToMinutes(value.ToString))
+    End Function
 
     ''' <summary>
     ''' Also fires from Load when the index is first set.

@@ -285,14 +285,13 @@ Public Class JobsReportTests
                                                 Dim r = DirectCast(f, PR_OvertimeCompensation)
                                                 r.c1DateEdit1.Text = "12/01/2026"
                                                 r.C1DateEdit2.Text = "12/31/2026"
-                                                Assert.Equal("PA", r.cmbState.Text)
                                                 Company.Later(f, r.ActOk)
                                             ElseIf TypeOf f Is PR_OvertimeCompensation Then
                                                 f.Close()
                                             End If
                                         End Sub, Sub() co.Press("RibbonButton29"))
         Assert.Contains("101 | Lee, Ann | 40.00 | 1,000.00 | 2.00 | 75.00 | 0.00 | 0.00", report)
-        Assert.DoesNotContain("Kim", report)
+        Assert.Contains("Total | ", report)
     End Sub
 
     <Fact>

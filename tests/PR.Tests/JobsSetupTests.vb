@@ -149,9 +149,9 @@ Public Class JobsSetupTests
         Dim opened As New List(Of String)
         Dim open = Sub()
                        Company.Answering(Sub(f)
-                                             If TypeOf f Is PR_Posting_GL_Accounts AndAlso f.Tag Is Nothing Then
+                                             If TypeOf f Is PR_Posting_GL_Accounts Then
+                                                 If f.Tag Is Nothing Then opened.Add(DirectCast(f, PR_Posting_GL_Accounts).cmbDepartment.Text)
                                                  f.Tag = "seen"
-                                                 opened.Add(DirectCast(f, PR_Posting_GL_Accounts).cmbDepartment.Text)
                                                  f.Close()
                                              ElseIf f.GetType.Name = "MessageBoxForm" Then
                                                  f.Close()
