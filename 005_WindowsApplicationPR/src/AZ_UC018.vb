@@ -89,11 +89,11 @@ Friend Class AZ_UC018
         ' 270.00.
         TextBox21.Text = FormatNumber(Double.Parse(TextBox20.Text) * Double.Parse(TextBox17.Text), 2)
 
-        TextBox22.Text = ""
-        TextBox23.Text = ""
-        TextBox24.Text = ""
+        TextBox22.Text = "0.00"
+        TextBox23.Text = "0.00"
+        TextBox24.Text = "0.00"
         TextBox25.Text = FormatNumber(Double.Parse(TextBox21.Text), 2)
-        TextBox26.Text = ""
+        TextBox26.Text = "0.00"
         ' The amount is carried to this line only when it exceeds 9.99; otherwise the line stays
         ' blank.
         TextBox27.Text = IIf(Double.Parse(TextBox25.Text) > 9.99, TextBox25.Text, "")
@@ -131,6 +131,7 @@ Friend Class AZ_UC018
 
         Dim InputFile As String = g_strDatabasePath + g_strMyCompanyID + "WorkingNotes/"
         Dim OutputFile As String = InputFile + "Arizona UC-018.pdf"
+        If Not IO.Directory.Exists(InputFile) Then IO.Directory.CreateDirectory(InputFile)
 
         Dim nLeft As Integer = 0
         Dim nTop As Integer = 0
@@ -244,7 +245,7 @@ Friend Class AZ_UC018
             rcf.Y = nTop + 430
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox26.Text), 2).ToString.Replace("$", ""), fntText, Brushes.Black, rcf, sf)
             rcf.Y = nTop + 455
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox27.Text), 2).ToString.Replace("$", ""), fntText, Brushes.Black, rcf, sf)
+            If TextBox27.Text.Length > 0 Then C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox27.Text), 2).ToString.Replace("$", ""), fntText, Brushes.Black, rcf, sf)
 
             rcf.X = nLeft + 500
             rcf.Y = nTop + 650

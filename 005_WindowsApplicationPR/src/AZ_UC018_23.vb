@@ -233,7 +233,7 @@ Partial Friend Class AZ_UC018_23
             rect.Y = intY + TextBox26.Location.Y * dblYScale
             Me.C1PdfDocument1.DrawString(FormatNumber(Double.Parse(Me.TextBox26.Text), 2).ToString.Replace(",", ""), myFont, Brushes.Black, rect, sf)
             rect.Y = intY + TextBox27.Location.Y * dblYScale
-            Me.C1PdfDocument1.DrawString(FormatNumber(Double.Parse(Me.TextBox27.Text), 2).ToString.Replace(",", ""), myFont, Brushes.Black, rect, sf)
+            If Me.TextBox27.Text.Length > 0 Then Me.C1PdfDocument1.DrawString(FormatNumber(Double.Parse(Me.TextBox27.Text), 2).ToString.Replace(",", ""), myFont, Brushes.Black, rect, sf)
 
             rect.X = intX + TextBox28.Location.X * dblXScale
             ' TextBox28 is printed 5 points lower than its scaled position. TextBox29 reuses

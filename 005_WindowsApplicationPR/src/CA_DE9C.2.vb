@@ -11,7 +11,7 @@ Partial Class CA_DE9C
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
 #Region "General Declarations"
-    Private m_txtState As String
+    Private m_txtState As String = GetStateCodes(Utility.StateCode._CA)
 #End Region
 
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer

@@ -207,7 +207,7 @@ Partial Friend Class CA_DE9C
                         ' An empty SSN leaves column 1 blank and does not raise the invalid-SSN
                         ' warning.
                         If l_strSSN.Length > 0 Then
-                            C1FlexGrid1(C1FlexGrid1.Rows.Count - 1, 1) = l_SecMngr.StringDecrypt(l_strSSN, g_MSGText).Replace("", "").Replace("", "")
+                            C1FlexGrid1(C1FlexGrid1.Rows.Count - 1, 1) = l_SecMngr.StringDecrypt(l_strSSN, g_MSGText)
                             ' Any decrypted value shorter than 9 characters sets the flag; the
                             ' warning is shown once after the loop.
                             If C1FlexGrid1(C1FlexGrid1.Rows.Count - 1, 1).ToString.Length < 9 Then

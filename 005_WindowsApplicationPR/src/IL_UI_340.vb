@@ -97,7 +97,7 @@ Partial Class IL_UI_340
         TextBox12.Text = "X"
         TextBox13.Text = "X"
         TextBox14.Text = "X"
-        TextBox15.Text = FormatNumber(Decimal.Parse(TextBox9.Text) + Decimal.Parse(TextBox10.Text), 2)
+        TextBox15.Text = FormatNumber(ToDecimal(TextBox9.Text) + ToDecimal(TextBox10.Text), 2)
 
         Dim dblAdd As Decimal
         ' dblAdd starts at zero, and its value after this call is shown as the total in TextBox16.
@@ -135,6 +135,7 @@ Partial Class IL_UI_340
         C1PdfDocument1.Clear()
         Dim strPathPrep As String = g_strDatabasePath & g_strMyCompanyID & "\generated_PDF\QFile_Download_flat_file"
         Dim strPathCheck As String = strPathPrep & "\il-40.pdf"
+        If Not System.IO.Directory.Exists(strPathPrep) Then System.IO.Directory.CreateDirectory(strPathPrep)
 
         Dim intX As Integer = 0
         Dim intY As Integer = 0
@@ -283,28 +284,28 @@ Partial Class IL_UI_340
 
                 rect.Y = intY + TextBox9.Location.Y * sngRatioY
                 rect.X = intX + TextBox9.Location.X * sngRatioX
-                C1PdfDocument1.DrawString(FormatNumber(TextBox9.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
+                If IsNumeric(TextBox9.Text) Then C1PdfDocument1.DrawString(FormatNumber(TextBox9.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
 
                 rect.Y = intY + TextBox10.Location.Y * sngRatioY
                 rect.X = intX + TextBox10.Location.X * sngRatioX
-                C1PdfDocument1.DrawString(FormatNumber(TextBox10.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
+                If IsNumeric(TextBox10.Text) Then C1PdfDocument1.DrawString(FormatNumber(TextBox10.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
 
 
                 rect.Y = intY + TextBox11.Location.Y * sngRatioY
                 rect.X = intX + TextBox11.Location.X * sngRatioX
-                C1PdfDocument1.DrawString(FormatNumber(TextBox11.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
+                If IsNumeric(TextBox11.Text) Then C1PdfDocument1.DrawString(FormatNumber(TextBox11.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
 
                 rect.Y = intY + TextBox12.Location.Y * sngRatioY
                 rect.X = intX + TextBox12.Location.X * sngRatioX
-                C1PdfDocument1.DrawString(FormatNumber(TextBox12.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
+                If IsNumeric(TextBox12.Text) Then C1PdfDocument1.DrawString(FormatNumber(TextBox12.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
 
                 rect.Y = intY + TextBox13.Location.Y * sngRatioY
                 rect.X = intX + TextBox13.Location.X * sngRatioX
-                C1PdfDocument1.DrawString(FormatNumber(TextBox13.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
+                If IsNumeric(TextBox13.Text) Then C1PdfDocument1.DrawString(FormatNumber(TextBox13.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
 
                 rect.Y = intY + TextBox14.Location.Y * sngRatioY
                 rect.X = intX + TextBox14.Location.X * sngRatioX
-                C1PdfDocument1.DrawString(FormatNumber(TextBox14.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
+                If IsNumeric(TextBox14.Text) Then C1PdfDocument1.DrawString(FormatNumber(TextBox14.Text, 2).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
 
                 rect.Y = intY + TextBox15.Location.Y * sngRatioY
                 rect.X = intX + TextBox15.Location.X * sngRatioX

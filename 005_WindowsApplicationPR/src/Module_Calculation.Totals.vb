@@ -157,6 +157,90 @@ Partial Module Module_Calculation
     End Sub
 
     ''' <summary>
+    ''' The 941's and 944's wage lines of the period, under the keys GetSubjectWagesInformation fills
+    ''' (whose SQL reads another version's tables), over the checks of the employees of one kind: 0
+    ''' wages, tips and other compensation (subject to federal withholding), 1 social security wages and
+    ''' 3 social security tips (pay types 5 and 6), each employee's up to the year's wage base, 5
+    ''' Medicare wages and tips, 6 the Medicare wages above the additional Medicare threshold; 2 and 4
+    ''' stay 0. Wages paid earlier in the year use up the wage base and the threshold.
+    ''' </summary>
+    Friend Sub GetSubjectWagesOfChecks(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByRef htSubjectWages As Hashtable,
+                                       Optional ByVal intEmployeeType As PR_EmployeeType = PR_EmployeeType._941)
+        For intKey As Integer = 0 To 6
+            htSubjectWages(intKey) = 0D
+        Next
+        Try
+            Dim decSSLimit As Decimal = GetEmployerSocialSecurityTaxLimit(datFirstDay.Year)
+            Dim decHiMedLimit As Decimal = GetEmployeeHiMedicareWagesLimit(datFirstDay.Year, 0)
+            Using db As New MyDatabaseContext(g_strConnectionString)
+                db.ObjectTrackingEnabled = False
+                db.LoadOptions = PayLineLoadOptions()
+                Dim flags = PayTypeFlags(db)
+                Dim earlierSS As New Dictionary(Of Long, Decimal)
+                Dim earlierMed As New Dictionary(Of Long, Decimal)
+                For Each line In PayrollPayLines(db, New Date(datFirstDay.Year, 1, 1), datLastDay).OrderBy(Function(p) p.Main_CheckRegister.CheckDate).ToList
+                    Dim check = line.Main_CheckRegister
+                    If check.PR_EmployeeInfo Is Nothing OrElse check.PR_EmployeeInfo.EmpType <> CInt(intEmployeeType) Then Continue For
+                    Dim empId As Long = check.IdEmployee.GetValueOrDefault
+                    Dim amount As Decimal = line.TotalAmount.GetValueOrDefault
+                    Dim inPeriod As Boolean = check.CheckDate.GetValueOrDefault >= datFirstDay
+                    Dim before As Decimal = 0
+                    If IsSubject(flags, line, Function(t) t.FICA) Then
+                        earlierSS.TryGetValue(empId, before)
+                        earlierSS(empId) = before + amount
+                        Dim intKey As Integer = If(line.IdDescription = PR_PayTypeDefault._Tips_Cash OrElse line.IdDescription = PR_PayTypeDefault._Tips_Charge, 3, 1)
+                        If inPeriod Then htSubjectWages(intKey) += If(decSSLimit > 0, Math.Max(0D, Math.Min(amount, decSSLimit - before)), amount)
+                    End If
+                    If IsSubject(flags, line, Function(t) t.MED) Then
+                        before = 0
+                        earlierMed.TryGetValue(empId, before)
+                        earlierMed(empId) = before + amount
+                        If inPeriod Then htSubjectWages(5) += amount
+                        If inPeriod Then htSubjectWages(6) += Math.Max(0D, amount - Math.Max(0D, decHiMedLimit - before))
+                    End If
+                    If inPeriod AndAlso IsSubject(flags, line, Function(t) t.FWT) Then htSubjectWages(0) += amount
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The federal income tax withheld from the employees reported on the 941 on each day of the
+    ''' period, added into the day's box of its month of the quarter and into that month's total: the
+    ''' job NewGetFederalDeductionAmount does over another version's tables.
+    ''' </summary>
+    Friend Sub GetFederalWithholdingByDay(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByRef Month_1 As Collection, ByRef Month_2 As Collection, ByRef Month_3 As Collection, ByRef dblTotalMounth1 As Decimal, ByRef dblTotalMounth2 As Decimal, ByRef dblTotalMounth3 As Decimal)
+        Try
+            Using db As New MyDatabaseContext(g_strConnectionString)
+                db.ObjectTrackingEnabled = False
+                Dim rows = (From d In db.PR_DeductionInformation
+                            Where d.IdDescription = CLng(PR_DeductionDefault._FederalWT) And d.Main_CheckRegister.CheckType = 2 And
+                                  Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
+                                  d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay And
+                                  d.Main_CheckRegister.PR_EmployeeInfo.EmpType = CInt(PR_EmployeeType._941)
+                            Select d.Amount, d.Main_CheckRegister.CheckDate).ToList
+                For Each r In rows
+                    Dim datPaid As Date = r.CheckDate.Value
+                    Dim decAmount As Decimal = Math.Abs(r.Amount.GetValueOrDefault)
+                    Select Case (datPaid.Month - 1) Mod 3
+                        Case 0
+                            dblTotalMounth1 += decAmount
+                            Month_1(datPaid.Day).Text = FormatNumber(ConvertCurrentToDouble(Month_1(datPaid.Day).Text) + decAmount, 2)
+                        Case 1
+                            dblTotalMounth2 += decAmount
+                            Month_2(datPaid.Day).Text = FormatNumber(ConvertCurrentToDouble(Month_2(datPaid.Day).Text) + decAmount, 2)
+                        Case 2
+                            dblTotalMounth3 += decAmount
+                            Month_3(datPaid.Day).Text = FormatNumber(ConvertCurrentToDouble(Month_3(datPaid.Day).Text) + decAmount, 2)
+                    End Select
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Washington's unemployment-subject wages for the quarter, each employee counted up to
     ''' decTaxableCap for the year when a cap is given; as text with two decimals when blnAsText.
     ''' </summary>

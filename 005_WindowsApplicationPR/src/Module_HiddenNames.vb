@@ -236,7 +236,7 @@ Partial Module HiddenNames
     Friend Const REPORT_RPT_NAME_PRE_944FY20 As String = "REPORT_RPT_NAME_PRE_944FY20"
     Friend Const FORM_STR_941 As String = "FORM_STR_941"
     Friend Const STR_MEDIATYPE_SYMBOL As String = "STR_MEDIATYPE_SYMBOL"
-    Friend Const SUBJECT_941_S As String = "SUBJECT_941_S"
+    Friend Const SUBJECT_941_S As Integer = PR_EmployeeType._943
     Friend Const rptError As String = "rptError"
     Friend Const rptErrorPrintReport As String = "rptErrorPrintReport"
     Friend Const gstrSSTax As String = "gstrSSTax"

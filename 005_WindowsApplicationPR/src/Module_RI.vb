@@ -6,7 +6,8 @@ Module Module_RI
     ''' </summary>
     Friend Sub Retrieve_RI_TX_17_Infomation(ByRef fg1 As C1.Win.C1FlexGrid.C1FlexGrid, ByRef decTotalAmount As Decimal, ByVal datQuarterFirstDay As Date, ByVal datQuarterLastDay As Date)
         Dim strABCSel As String
-        Dim strState As String = g_strState
+        ' The employees' state is its postal code.
+        Dim strState As String = GetStateCode(g_strState)
 
         Dim dr1() As DataRow
         Dim dr3() As DataRow
@@ -36,17 +37,21 @@ Module Module_RI
         fg1.Rows.Count = 0
         strABCSel = String.Empty
 
-        strABCSel = "" + datQuarterFirstDay.ToShortDateString + "" + datQuarterLastDay.ToShortDateString + ""
+        ' The quarter's payroll checks (their weeks worked in column 10) and their pay lines (pay or
+        ' pre-tax deduction by column 20; amount, regular and overtime minutes), the pay types' and
+        ' pre-tax deductions' flags by description, and the employees, by the columns of the data
+        ' model's tables.
+        strABCSel = "SELECT *, CheckDate AS PayDate FROM Main_CheckRegister WHERE CheckType = 2 AND (CheckVoid IS NULL OR CheckVoid = 0) AND CheckDate >= @First AND CheckDate <= @Last"
         ' The lookup tables are loaded once, before the read loop. Every later Select filters them
         ' in memory.
-        Dim dtEmployeeInfoTable As DataTable = Module_DataTable.QueryDatabaseForTable("EmployeeInfoTable", strABCSel)
-        strABCSel = "" + datQuarterFirstDay.ToShortDateString + "" + datQuarterLastDay.ToShortDateString + ""
-        Dim dtIncomeTable As DataTable = Module_DataTable.QueryDatabaseForTable("IncomeTable", strABCSel)
-        strABCSel = ""
+        Dim dtEmployeeInfoTable As DataTable = QueryQuarterForTable("EmployeeInfoTable", strABCSel, datQuarterFirstDay, datQuarterLastDay)
+        strABCSel = "SELECT p.*, p.PostID AS ABC, p.IdDescription AS E3123, p.TotalAmount AS Column09, p.TotalAmount AS Column10, p.RegHours AS Column13A, p.OTHours AS Column13B, c.CheckDate AS PayDate FROM PR_PayInformation p INNER JOIN Main_CheckRegister c ON c.Id = p.PostID WHERE c.CheckType = 2 AND c.CheckDate >= @First AND c.CheckDate <= @Last"
+        Dim dtIncomeTable As DataTable = QueryQuarterForTable("IncomeTable", strABCSel, datQuarterFirstDay, datQuarterLastDay)
+        strABCSel = "SELECT *, IdDescription AS E3123 FROM PR_PayType"
         Dim dtWHR_IncomeTable As DataTable = Module_DataTable.QueryDatabaseForTable("WHR_IncomeTable", strABCSel)
-        strABCSel = ""
+        strABCSel = "SELECT *, IdDescription AS E3123 FROM PR_PreTaxDeduction"
         Dim dtEmployeeTable As DataTable = Module_DataTable.QueryDatabaseForTable("EmployeeTable", strABCSel)
-        strABCSel = ""
+        strABCSel = "SELECT * FROM PR_EmployeeInfo"
         Dim dtWHR_EmployeeInfoTable As DataTable = Module_DataTable.QueryDatabaseForTable("WHR_EmployeeInfoTable", strABCSel)
         bFound = False
         bClaimWarranty = False
@@ -59,12 +64,14 @@ Module Module_RI
         decColumn13 = 0
         lngHours = 0
         objEncryption = New WELSANOR.MainSecurityManager
-        strABCSel = "SELECT EMPNO FROM " + datQuarterFirstDay.ToShortDateString + "' And " + datQuarterLastDay.ToShortDateString + "'"
+        strABCSel = "SELECT DISTINCT IdEmployee AS EMPNO FROM Main_CheckRegister WHERE CheckType = 2 AND CheckDate >= @First AND CheckDate <= @Last"
 
         employeeInfoConnection = New SqlServerCe.SqlCeConnection(g_strConnectionString)
 
         Try
             employeeInfoCommand = New SqlServerCe.SqlCeCommand(strABCSel, employeeInfoConnection)
+            employeeInfoCommand.Parameters.AddWithValue("@First", datQuarterFirstDay)
+            employeeInfoCommand.Parameters.AddWithValue("@Last", datQuarterLastDay)
 
             Try
                employeeInfoConnection.Open()
@@ -76,7 +83,7 @@ Module Module_RI
                   '***************** Getting the report data **********************
                   While employeeInfoReader.Read()
                   '****************************************************************
-                  strABC = "" + employeeInfoReader("EMPNO").ToString
+                  strABC = "Id = " + employeeInfoReader("EMPNO").ToString
                   dr3 = dtWHR_EmployeeInfoTable.Select(strABC)
                   If dr3.Length <> 0 Then
                      ' Only employees whose WHR info row matches the configured state are
@@ -90,7 +97,7 @@ Module Module_RI
                         strColumn14 = IIf(Not IsDBNull(dr3(0).Item(4)), dr3(0).Item(4), "")
                         strClass = IIf(Not IsDBNull(dr3(0).Item(1)), dr3(0).Item(1), "") 'Class code
                         strName = IIf(Not IsDBNull(dr3(0).Item(2)), dr3(0).Item(2), "") 'Name
-                        strABC = "" + employeeInfoReader("EMPNO").ToString
+                        strABC = "IdEmployee = " + employeeInfoReader("EMPNO").ToString
                         dr4 = dtEmployeeInfoTable.Select(strABC, "PayDate Desc")
                         If Not IsDBNull(dr3(0).Item(62)) Then
                            bClaimWarranty = dr3(0).Item(62)
@@ -166,4 +173,17 @@ Module Module_RI
             If employeeInfoConnection IsNot Nothing Then employeeInfoConnection.Dispose()
         End Try
    End Sub
+
+    ''' <summary>The rows of a query of the quarter, its first and last day passed as @First and @Last.</summary>
+    Private Function QueryQuarterForTable(ByVal tableName As String, ByVal queryCommand As String, ByVal datFirstDay As Date, ByVal datLastDay As Date) As DataTable
+        Dim returnTable As New DataTable(tableName)
+        Using connection As New SqlServerCe.SqlCeConnection(g_strConnectionString),
+              command As New SqlServerCe.SqlCeCommand(queryCommand, connection)
+            command.Parameters.AddWithValue("@First", datFirstDay)
+            command.Parameters.AddWithValue("@Last", datLastDay)
+            connection.Open()
+            returnTable.Load(command.ExecuteReader())
+        End Using
+        Return returnTable
+    End Function
 End Module

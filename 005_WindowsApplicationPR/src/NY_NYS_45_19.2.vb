@@ -167,16 +167,16 @@ Partial Class NY_NYS_45_19
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox16.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
 
             rectF.Y = iYCoord + (TextBox17.Location.Y * decMM_Y)
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox17.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
+            If TextBox17.Text.Length > 0 Then C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox17.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
 
             rectF.Y = iYCoord + (TextBox18.Location.Y * decMM_Y)
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox18.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
 
             rectF.Y = iYCoord + (TextBox19.Location.Y * decMM_Y)
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox19.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
+            If TextBox19.Text.Length > 0 Then C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox19.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
 
-            ' Optional lines are skipped when blank. The unguarded amounts above must always hold
-            ' a number or the whole print aborts.
+            ' Optional lines are skipped when blank. The other amounts above must always hold a
+            ' number or the whole print aborts.
             If TextBox20.Text.Length > 0 Then
                 rectF.Y = iYCoord + (TextBox20.Location.Y * decMM_Y)
                 C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox20.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
@@ -203,7 +203,7 @@ Partial Class NY_NYS_45_19
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox25.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
 
             rectF.Y = iYCoord + (TextBox26.Location.Y * decMM_Y)
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox26.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
+            If TextBox26.Text.Length > 0 Then C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox26.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)
 
             rectF.Y = iYCoord + (TextBox27.Location.Y * decMM_Y)
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox27.Text), 2).ToString().Replace("$", "").Replace("-", ""), objFontDefault, Brushes.Black, rectF, fmt)

@@ -204,13 +204,13 @@ Partial Class OR_OQ
 
         Dim intMinutes As Integer
         intMinutes = CalculateHours(hdtStartDate, hdtEndDate)
-        ' This text is parsed as a number in the assessment step, so its format must stay numeric.
+        ' The assessment step reads the whole hours back with Val, which stops at the colon.
         TextBox35.Text = ConvertMinutesToHours(intMinutes, True)
 
         ' The hourly assessment combines the employer and employee shares. At 0.0110 each, the
         ' rate is 0.0220, and 1,000 hours give 22.00.
         TextBox36.Text = FormatNumber(sngWBFEmployerRate + sngWBFEmployeeRate, 4)
-        TextBox37.Text = FormatNumber(Double.Parse(TextBox35.Text) * Double.Parse(TextBox36.Text), 2)
+        TextBox37.Text = FormatNumber(Val(TextBox35.Text) * Double.Parse(TextBox36.Text), 2)
 
         dblSUIPaid = GetTaxesDepositPaid(g_Year, hdtStartDate, hdtEndDate, PR_Subject._StateOther, strOfficialState, 0)
         TextBox38.Text = FormatNumber(dblSUIPaid, 2)

@@ -4,6 +4,11 @@ Imports System.Data.OleDb
 Partial Class OR_OQ_23
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
+    Private Sub OR_OQ_23_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Me.VisualStyle = g_ProgramVisualStyle
+        GetListDepositors(Me.ComboBox1)
+        Call RetrieveInfomation()
+    End Sub
 
     Private Sub RetrieveInfomation()
 
@@ -126,7 +131,7 @@ Partial Class OR_OQ_23
         Dim intMinutes As Integer = CalculateHours(_date, _dateTo)
         TextBox35.Text = ConvertMinutesToHours(intMinutes, True)
         TextBox36.Text = FormatNumber(dblTrimetRate + dblStatewideTransitRate, 4)
-        TextBox37.Text = FormatNumber(Double.Parse(TextBox35.Text) * Double.Parse(TextBox36.Text), 2)
+        TextBox37.Text = FormatNumber(Val(TextBox35.Text) * Double.Parse(TextBox36.Text), 2)
         '2021.Q1--------------
         curTax = GetTaxesDepositPaid(g_Year, _date, _dateTo, PR_Subject._OtherEmploymentTax, strState, 0L)
         TextBox38.Text = FormatNumber(curTax, 2)

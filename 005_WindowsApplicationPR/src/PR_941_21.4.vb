@@ -98,7 +98,7 @@ Partial Class PR_941_21
 
         hashSubjectWagesInformation = New Hashtable
 
-        Call GetSubjectWagesInformation(dtmStartDate, dtmEndDate, hashSubjectWagesInformation, PR_EmployeeType._941)
+        Call GetSubjectWagesOfChecks(dtmStartDate, dtmEndDate, hashSubjectWagesInformation, PR_EmployeeType._941)
         Me.TextBox8.Text = GetNumberOfEmployeesForPayPeriod(dtmStartDate, dtmDepositDate, 0)
         Me.TextBox9.Text = FormatNumber(hashSubjectWagesInformation.Item(SSE_Line._1), 2)
         Me.TextBox10.Text = FormatNumber(GetFederalDeductionAmount(dtmStartDate, dtmEndDate, PR_DeductionDefault._FederalWT, PR_EmployeeType._941), 2)

@@ -101,7 +101,7 @@ Partial Class PR_941_21_Q2
         Dim hashWages As New Hashtable
 
         ' The code reads integer keys 0, 1, 3, 5 and 6 from hashWages after this call fills it.
-        GetSubjectWagesInformation(paystart, dtpEndDate, hashWages, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(paystart, dtpEndDate, hashWages, PR_EmployeeType._941)
 
         TextBox8.Text = GetNumberOfEmployeesForPayPeriod(paystart, dtpDeadline, 0)
         TextBox9.Text = FormatNumber(hashWages.Item(0), 2)

@@ -250,7 +250,7 @@ Partial Class PR_941_22
 
         'Calculate Amount to enter in Line 2
         myHashTable = New Hashtable()
-        GetSubjectWagesInformation(dtmFrom, dtmTo, myHashTable, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(dtmFrom, dtmTo, myHashTable, PR_EmployeeType._941)
 
         ' The count covers only dtmFrom through the 12th of the third month.
         TextBox8.Text = GetNumberOfEmployeesForPayPeriod(dtmFrom, dtmEndDate, 0)

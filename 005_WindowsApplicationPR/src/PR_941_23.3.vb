@@ -89,7 +89,7 @@ Partial Friend Class PR_941_23
         '#0 - Number of Employee
         '#1 - Box_3
         hashAmountRange = New Hashtable
-        GetSubjectWagesInformation(dtBegin, dtEnd, hashAmountRange, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(dtBegin, dtEnd, hashAmountRange, PR_EmployeeType._941)
         TextBox8.Text = GetNumberOfEmployeesForPayPeriod(dtBegin, dtCalendar12, 0)
         TextBox9.Text = FormatNumber(hashAmountRange(0), 2)
 

@@ -78,7 +78,7 @@ Partial Class PR_941_23
 
             ' This must run after the daily loop because it receives the monthly totals
             ' accumulated there.
-            NewGetFederalDeductionAmount(datQuarterFirstDay, datQuarterLastDay, Month_1, Month_2, Month_3, dblMonth1, dblMonth2, dblMonth3)
+            GetFederalWithholdingByDay(datQuarterFirstDay, datQuarterLastDay, Month_1, Month_2, Month_3, dblMonth1, dblMonth2, dblMonth3)
 
             ' A monthly total of zero shows as blank, but the quarter total below is always shown,
             ' as 0.00 if needed.

@@ -152,7 +152,7 @@ Partial Class PR_941_24
 
 
         Dim l_localhash As New Hashtable
-        GetSubjectWagesInformation(qStartDate1, qEndDate1, l_localhash, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(qStartDate1, qEndDate1, l_localhash, PR_EmployeeType._941)
 
         TextBox8.Text = GetNumberOfEmployeesForPayPeriod(qStartDate1, qDate12, 0)
 

@@ -46,7 +46,7 @@ Partial Class PR_941_24
         Try
             ' The loop below reads these arrays as (month 1-3, day 1-31), so only those index
             ' ranges are used.
-            NewGetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, dblWagesMonth1, dblWagesMonth2, _
+            GetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, dblWagesMonth1, dblWagesMonth2, _
                                           dblFITWMonth1, dblFITWMonth2, dblWagesMonth3, 0, False)
 
             '=======================================================
@@ -99,7 +99,7 @@ Partial Class PR_941_24
                 Next m_i1stDayOfPayrollMonth
             Next iEmpl
 
-            NewGetFederalDeductionAmount(datQuarterFirstDay, datQuarterLastDay, Month_1, Month_2, Month_3, dblPriorAmount, dblCurrentAmount, dblTotalPayrollTax)
+            GetFederalWithholdingByDay(datQuarterFirstDay, datQuarterLastDay, Month_1, Month_2, Month_3, dblPriorAmount, dblCurrentAmount, dblTotalPayrollTax)
 
             ' A month total of zero shows as a blank box, but the quarter total on TextBox152
             ' always shows, even as 0.00.

@@ -131,7 +131,7 @@ Partial Class PR_941_26
         End Select
 
         Dim arrResult As Hashtable = New Hashtable
-        GetSubjectWagesInformation(dtmStartDate, dtmEndDate, arrResult, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(dtmStartDate, dtmEndDate, arrResult, PR_EmployeeType._941)
         TextBox8.Text = CStr(GetNumberOfEmployeesForPayPeriod(dtmStartDate, dtE1, 0))
         TextBox9.Text = FormatNumber(arrResult(0), 2)
         TextBox10.Text = FormatNumber(GetFederalDeductionAmount(dtmStartDate, dtmEndDate, PR_DeductionDefault._FederalWT, PR_EmployeeType._941), 2)

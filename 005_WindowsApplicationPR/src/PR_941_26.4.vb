@@ -73,7 +73,7 @@ Partial Class PR_941_26
 
         Try
             'The first month is the one stored in the sql server
-            Call NewGetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, _
+            Call GetTaxLiabilityForEmployee(datQuarterFirstDay, datQuarterLastDay, _
                                                 Wages_1, Tips_1, SsTips_1, TaxableTips_1, OnlySsTips_1, 0, False)
 
             'GET THE WAGES TO BE TAXED FOR EACH WEEK OF EACH MONTH OF THE QUARTER
@@ -123,7 +123,7 @@ Partial Class PR_941_26
 
             'Following the Descriptiopn added to the state form, only value is excluded, sick pay is used in top half of the form.
             'There is no need for monetary compensation exclusion either.
-            Call NewGetFederalDeductionAmount(datQuarterFirstDay, datQuarterLastDay, _
+            Call GetFederalWithholdingByDay(datQuarterFirstDay, datQuarterLastDay, _
                                 Month_1, Month_2, Month_3, _
                                 decWagesToBeTaxed_Month1, decWagesToBeTaxed_Month2, decWagesToBeTaxed_Month3)
 

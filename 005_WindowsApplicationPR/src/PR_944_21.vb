@@ -123,7 +123,7 @@ Partial Class PR_944_21
         dateLastDay = dateLastDay.AddMinutes(59)
 
         hash = New Hashtable
-        GetSubjectWagesInformation(dateFirstDay, dateLastDay, hash, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(dateFirstDay, dateLastDay, hash, PR_EmployeeType._941)
 
         TextBox9.Text = FormatNumber(hash.Item(PR_CalculationDataType.GrossWages), 2)
         TextBox10.Text = FormatNumber(Module_Calculation.GetFederalDeductionAmount(dateFirstDay, dateLastDay, PR_DeductionDefault._FederalWT, PR_EmployeeType._941), 2)

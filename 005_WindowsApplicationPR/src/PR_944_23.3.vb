@@ -16,7 +16,7 @@ Partial Class PR_944_23
         Hasobject = New Hashtable
 
         ' Step 1
-        GetSubjectWagesInformation(datFirstDayInQuarter, datLastDayInQuarter, Hasobject, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(datFirstDayInQuarter, datLastDayInQuarter, Hasobject, PR_EmployeeType._941)
 
         TextBox9.Text = FormatNumber(Hasobject.Item(0), 2)
         TextBox10.Text = FormatNumber(GetFederalDeductionAmount(datFirstDayInQuarter, _

@@ -120,7 +120,7 @@ Partial Friend Class PR_944_24
         '---Federal income tax withheld from wages, tips, and other compensation
         Dim myDayWorkHour As Hashtable
         myDayWorkHour = New Hashtable
-        Call GetSubjectWagesInformation(datFirstDay, datLastDay, myDayWorkHour, PR_EmployeeType._941)
+        Call GetSubjectWagesOfChecks(datFirstDay, datLastDay, myDayWorkHour, PR_EmployeeType._941)
 
         TextBox9.Text = FormatNumber(myDayWorkHour(0), 2)
         TextBox10.Text = FormatNumber(GetFederalDeductionAmount(datFirstDay, datLastDay, PR_DeductionDefault._FederalWT, PR_EmployeeType._941), 2)

@@ -121,7 +121,7 @@ Partial Class PR_944_25
         datLastDay = New DateTime(g_Year, 12, 31)
 
         hstableAmount = New Hashtable
-        GetSubjectWagesInformation(datFirstDay, datLastDay, hstableAmount, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(datFirstDay, datLastDay, hstableAmount, PR_EmployeeType._941)
         TextBox9.Text = FormatNumber(hstableAmount(0), 2)
         TextBox10.Text = FormatNumber(GetFederalDeductionAmount(datFirstDay, datLastDay, PR_DeductionDefault._FederalWT, PR_EmployeeType._941), 2) 'federal W/H
         TextBox11.Text = FormatNumber(hstableAmount(1), 2)

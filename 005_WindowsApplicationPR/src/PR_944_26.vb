@@ -109,7 +109,7 @@ Partial Class PR_944_26
         dtmLastDay = New Date(g_Year, 12, 31)
 
         Dim hstbAllEmployeeWages1 As New Hashtable
-        GetSubjectWagesInformation(dtmFirstDay, dtmLastDay, hstbAllEmployeeWages1, PR_EmployeeType._941)
+        GetSubjectWagesOfChecks(dtmFirstDay, dtmLastDay, hstbAllEmployeeWages1, PR_EmployeeType._941)
 
         '---------1. Number of employees who received wages, tips, or other compensation for the pay period including: Mar. 12 (Quarter 1), June 12 (Quarter 2), Sept. 12 (Quarter 3), Dec. 12 (Quarter 4)
 

@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("California,Idaho,Missouri,New Hampshire,North Carolina,Oregon,Rhode Island,Virginia")
+    Private ReadOnly co As New TaxFormCompany("Arizona,California,Idaho,Illinois,Missouri,New Hampshire,New York,North Carolina,Oregon,Rhode Island,Virginia")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -97,7 +97,13 @@ Public Class TaxFormStateTests
         co.AddStateRates("Rhode Island", 2024, (1S, 1.5F), (2S, 0.21F), (3S, 29200.0F))
         Dim rivera = co.AddEmployee("1", "Rivera", "RI")
         For m = 4 To 6
-            co.AddCheck(rivera, New Date(2024, m, 15), 3000D, "RI")
+            Dim check = co.AddCheck(rivera, New Date(2024, m, 15), 3000D, "RI")
+            ' Each check pays two weeks of 80 regular hours (held in minutes).
+            Using db = co.Context()
+                db.Main_CheckRegister.Single(Function(c) c.Id = check).PrWeeksWorked = 2
+                db.PR_PayInformation.Single(Function(p) p.PostID = check).RegHours = 80 * 60
+                db.SubmitChanges()
+            End Using
         Next
         co.ChoosePeriod(co.StateTab, 2024, 2)
         Dim group = co.ChooseState("Rhode Island")
@@ -116,6 +122,81 @@ Public Class TaxFormStateTests
         Assert.Contains("07/31/2024", text)
         Assert.Contains("9,000.00", text)
         Assert.Contains("153.90", text)
+        ' The employee's line: social security number, name, the quarter's wages, the weeks of the
+        ' checks and the hours worked.
+        Assert.Matches("123-45-6789\s+RIVERA-A\s+9,000.00\s+6\s+240", text)
+    End Sub
+
+    ''' <summary>
+    ''' California's DE 9C lists each employee of the state with the quarter's unemployment and
+    ''' withholding wages and the state tax withheld, and prints them; an employee of another state is
+    ''' not on it.
+    ''' </summary>
+    <Fact>
+    Public Sub CaliforniaDE9C_ListsTheStatesEmployeesWithTheQuartersWages_AndPrintsThem()
+        Dim rivera = co.AddEmployee("1", "Rivera", "CA")
+        Dim chen = co.AddEmployee("2", "Chen", "NC")
+        Using db = co.Context()
+            ' The employee screen saves the class chosen in its list.
+            For Each e In db.PR_EmployeeInfo
+                e.Class = 0
+            Next
+            db.SubmitChanges()
+        End Using
+        For m = 4 To 6
+            co.AddCheck(rivera, New Date(2024, m, 15), 3000D, "CA", (PR_DeductionDefault._StateWT, 90D))
+            co.AddCheck(chen, New Date(2024, m, 15), 1500D, "NC")
+        Next
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("California")
+
+        Dim listed As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Dim de9c = DirectCast(f, CA_DE9C)
+                                                  listed = Enumerable.Range(1, de9c.C1FlexGrid1.Rows.Count - 1).Select(Function(r) String.Join(" ", Enumerable.Range(2, 6).Select(Function(c) de9c.C1FlexGrid1(r, c)))).ToArray
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(1)))
+
+        Assert.Equal({"Alex  Rivera 9000.00 9000.00 270"}, listed)
+        Assert.Contains("RIVERA", text.ToUpper)
+        Assert.Contains("9,000.00", text)
+        Assert.DoesNotContain("CHEN", text.ToUpper)
+    End Sub
+
+    ''' <summary>
+    ''' The quarterly returns whose print stopped on a box it leaves blank or marks "X" (New York's
+    ''' NYS-45, Illinois' UI-3/40, Arizona's UC-018 of both versions) or whose boxes were never filled
+    ''' (Oregon's OQ of 2023 on) print the quarter's wages of the state's employee.
+    ''' </summary>
+    <Theory>
+    <InlineData("New York", "NY", 2024, "NY_NYS_45_19", "12,000")>
+    <InlineData("Illinois", "IL", 2024, "IL_UI_340", "12000.00")>
+    <InlineData("Arizona", "AZ", 2022, "AZ_UC018", "12,000.00")>
+    <InlineData("Arizona", "AZ", 2024, "AZ_UC018_23", "12000.00")>
+    <InlineData("Oregon", "OR", 2024, "OR_OQ_23", "12,000.00")>
+    Public Sub QuarterlyReturn_PrintsTheQuartersWages(ByVal state As String, ByVal code As String, ByVal year As Integer, ByVal screen As String, ByVal wages As String)
+        Dim rivera = co.AddEmployee("1", "Rivera", code)
+        For m = 4 To 6
+            co.AddCheck(rivera, New Date(year, m, 15), 4000D, code)
+        Next
+        co.ChoosePeriod(co.StateTab, year, 2)
+        Dim group = co.ChooseState(state)
+
+        Dim opened As String = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  opened = f.GetType.Name
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    f.Close()
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(0)))
+
+        Assert.Equal(screen, opened)
+        Assert.Contains(wages, text)
+        Assert.Contains("Sample Payroll Co", text)
     End Sub
 
     ''' <summary>Virginia's VA-15: the company and year it shows and the amounts typed into it are printed to PDF.</summary>

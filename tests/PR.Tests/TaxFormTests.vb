@@ -93,6 +93,7 @@ Public Class TaxFormTests
     ''' </summary>
     <Theory>
     <InlineData(2021, "142,800.00", "17,707.20")>
+    <InlineData(2022, "147,000.00", "18,228.00")>
     <InlineData(2024, "168,600.00", "20,906.40")>
     <InlineData(2025, "176,100.00", "21,836.40")>
     Public Sub SocialSecurityWagesStopAtTheYearsWageBase(ByVal year As Integer, ByVal wageBase As String, ByVal tax As String)
@@ -253,17 +254,17 @@ Public Class TaxFormTests
         Dim shown As String() = Nothing
         Dim text = TaxFormCompany.PrintedText(Sub(f)
                                                   Assert.IsType(Of PR_941_22)(f)
-                                                  shown = TaxFormCompany.Shown(f, "TextBox10", "TextBox87", "TextBox119", "TextBox151", "TextBox152")
+                                                  shown = TaxFormCompany.Shown(f, "TextBox9", "TextBox11", "TextBox15", "TextBox10", "TextBox87", "TextBox119", "TextBox151", "TextBox152")
                                                   f.BeginInvoke(Sub()
                                                                     TaxFormCompany.Click(f, "ActPrint")
                                                                     TaxFormCompany.Click(f, "ActCancel")
                                                                 End Sub)
                                               End Sub, Sub() co.Press(co.FederalTab, FederalButton(4)))
 
-        ' Line 3 federal income tax withheld; the liability of each month of the quarter (the
-        ' withholding with the employee's and employer's social security and Medicare) and of the
-        ' quarter.
-        Assert.Equal({"900.00", "759.00", "759.00", "759.00", "2,277.00"}, shown)
+        ' Line 2 wages, lines 5a and 5c the social security and Medicare wages, line 3 federal
+        ' income tax withheld; the liability of each month of the quarter (the withholding with the
+        ' employee's and employer's social security and Medicare) and of the quarter.
+        Assert.Equal({"9,000.00", "9,000.00", "9,000.00", "900.00", "759.00", "759.00", "759.00", "2,277.00"}, shown)
         Assert.Contains("2,277", text)
         Assert.Contains("Sample Payroll Co", text)
     End Sub
@@ -276,17 +277,78 @@ Public Class TaxFormTests
         Dim shown As String() = Nothing
         Dim text = TaxFormCompany.PrintedText(Sub(f)
                                                   Assert.IsType(Of PR_944_24)(f)
-                                                  shown = TaxFormCompany.Shown(f, "TextBox10", "TextBox57", "TextBox62", "TextBox68", "TextBox69")
+                                                  shown = TaxFormCompany.Shown(f, "TextBox9", "TextBox11", "TextBox15", "TextBox10", "TextBox57", "TextBox62", "TextBox68", "TextBox69")
                                                   f.BeginInvoke(Sub()
                                                                     TaxFormCompany.Click(f, "ActPrint")
                                                                     TaxFormCompany.Click(f, "ActCancel")
                                                                 End Sub)
                                               End Sub, Sub() co.Press(co.FederalTab, FederalButton(7)))
 
-        ' Line 2 federal income tax withheld in the year; the liability of January, June and
-        ' December (the withholding with both halves of social security and Medicare) and of the year.
-        Assert.Equal({"3,600.00", "759.00", "759.00", "759.00", "9,108.00"}, shown)
+        ' Line 1 wages, lines 4a and 4c the social security and Medicare wages, line 2 federal
+        ' income tax withheld in the year; the liability of January, June and December (the
+        ' withholding with both halves of social security and Medicare) and of the year.
+        Assert.Equal({"36,000.00", "36,000.00", "36,000.00", "3,600.00", "759.00", "759.00", "759.00", "9,108.00"}, shown)
         Assert.Contains("9,108", text)
+    End Sub
+
+    ''' <summary>
+    ''' The 941 of 2024 and of 2026 (their own versions): the quarter's wage lines and the liability of
+    ''' each month on line 16, from the checks of the employees reported on the 941.
+    ''' </summary>
+    <Theory>
+    <InlineData(2024, "PR_941_24")>
+    <InlineData(2026, "PR_941_26")>
+    Public Sub Form941_OfItsYear_TotalsTheWagesAndMonthlyLiability_AndPrintsThem(ByVal year As Integer, ByVal screen As String)
+        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), year, 3000D)
+        PayMonthly(co.AddEmployee("2", "Chen", "CA", PR_EmployeeType._943), year, 1000D)
+        co.ChoosePeriod(co.FederalTab, year, 2)
+
+        Dim shown As String() = Nothing
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.Equal(screen, f.GetType.Name)
+                                                  shown = TaxFormCompany.Shown(f, "TextBox9", "TextBox11", "TextBox15", "TextBox87", "TextBox119", "TextBox151", "TextBox152")
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.FederalTab, FederalButton(4)))
+
+        Assert.Equal({"9,000.00", "9,000.00", "9,000.00", "759.00", "759.00", "759.00", "2,277.00"}, shown)
+        Assert.Contains("2,277", text)
+    End Sub
+
+    ''' <summary>
+    ''' The 944's wage lines take each employee's checks of the year in order: social security wages
+    ''' stop at the year's wage base, Medicare wages above the additional Medicare threshold are on
+    ''' their own line.
+    ''' </summary>
+    <Fact>
+    Public Sub Form944_SocialSecurityWagesStopAtTheWageBase_AndMedicareWagesAboveTheThresholdOweTheAdditionalTax()
+        Dim rivera = co.AddEmployee("1", "Rivera", "CA")
+        co.AddCheck(rivera, New Date(2024, 3, 15), 150000D, "CA")
+        co.AddCheck(rivera, New Date(2024, 9, 15), 80000D, "CA")
+        co.ChoosePeriod(co.FederalTab, 2024, 4)
+
+        Dim shown As String() = Nothing
+        TaxFormCompany.Answering(Sub(f)
+                                     shown = TaxFormCompany.Shown(f, "TextBox9", "TextBox11", "TextBox15", "TextBox17")
+                                     f.BeginInvoke(Sub() TaxFormCompany.Click(f, "ActCancel"))
+                                 End Sub, Sub() co.Press(co.FederalTab, FederalButton(7)))
+
+        Assert.Equal({"230,000.00", "168,600.00", "230,000.00", "30,000.00"}, shown)
+    End Sub
+
+    ''' <summary>
+    ''' A check's federal income tax of each year by that year's percentage method (Form W-4 of
+    ''' 2020 or later): 1,000 a week, single, is 52,000 a year less the 8,600 adjustment.
+    ''' </summary>
+    <Theory>
+    <InlineData("2021", 87)>
+    <InlineData("2022", 86)>
+    <InlineData("2023", 84)>
+    <InlineData("2024", 82)>
+    Public Sub FederalWithholding_OfEachYear_ComesFromThatYearsTables(ByVal year As String, ByVal tax As Decimal)
+        Assert.Equal(tax, Module_CreateCheck.CalculateFederalWithholding_Check(year, 1, "123-45-6789", 1000D, 1000D, 0, 0D, 0, "Weekly", 1, 0, False, "01/06/2020"))
     End Sub
 
     ''' <summary>Which screen a federal button opens for a year (and quarter): each year has its own version of the return.</summary>
