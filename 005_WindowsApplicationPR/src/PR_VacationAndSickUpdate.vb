@@ -314,8 +314,9 @@ Friend Class PR_VacationAndSickUpdate
 
     Private Sub C1FlexGrid1_AfterEdit(sender As Object, e As C1.Win.C1FlexGrid.RowColEventArgs) Handles C1FlexGrid1.AfterEdit
         ' Normalizes typed hours in the balance columns (4 and up). For example, "8" and "8:" both
-        ' become "8:00", and "8:30" is kept as it is. Text that GettingValidHoursFormat rejects is
-        ' cleared.
+        ' become "8:00", and "8:30" is kept as it is. Text that is not hours and minutes is cleared;
+        ' a balance may pass 24 hours ("40:00"), which GettingValidHoursFormat, a check of a day's
+        ' hours, refuses.
         If e.Col > 3 Then
             Dim strDecimalString As String = C1FlexGrid1(e.Row, e.Col).ToString.Trim + ""
             If strDecimalString.Length > 0 Then
@@ -328,7 +329,7 @@ Friend Class PR_VacationAndSickUpdate
                     strDecimalString += "00"
                 End If
             End If
-            If GettingValidHoursFormat(strDecimalString) Then
+            If System.Text.RegularExpressions.Regex.IsMatch(strDecimalString, "^\d+:[0-5]\d$") Then
                 C1FlexGrid1(e.Row, e.Col) = strDecimalString
             Else
                 C1FlexGrid1(e.Row, e.Col) = ""

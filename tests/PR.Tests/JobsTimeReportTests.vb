@@ -122,4 +122,41 @@ Public Class JobsTimeReportTests
         Assert.Contains("101 | Lee, Ann | Active | 40:0 | 8:0 | 32:0 | 24:0 | 0:0 | 24:0", report)
         Assert.Contains(" | 12/11/2026 Check 1001 |  |  | 8:0 |  |  |  | ", report)
     End Sub
+
+    <Fact>
+    Public Sub VacationAndSickUpdate_SavesTheEarnedHoursTyped_WhichTheReportShows()
+        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+        Using db = co.Context()
+            ' The employee's vacation and sick rows as the employee screen saves them (accrued by pay period): no hours yet.
+            db.PR_EmployeeInfo.Single(Function(e) e.Id = id).VacationAccrueType = 0
+            db.PR_VacationAndSick.InsertOnSubmit(New PR_VacationAndSick With {.EmpID = id, .VacationTime = True, .Value1 = 0, .Value2 = 0, .CreateDate = Now})
+            db.SubmitChanges()
+        End Using
+        Company.Answering(Sub(f)
+                              If Company.AnswerYes(f) Then Return
+                              If TypeOf f Is PR_VacationAndSickUpdate AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim vs = DirectCast(f, PR_VacationAndSickUpdate)
+                                  ' Earned, with the Carry cell left blank.
+                                  Company.Type(vs.C1FlexGrid1, 1, 4, "40")
+                                  Company.Later(f, vs.ActOk)
+                              ElseIf TypeOf f Is PR_VacationAndSickUpdate Then
+                                  Using db = co.Context()
+                                      If db.PR_VacationAndSick.Single.Value1 > 0 Then f.Close()
+                                  End Using
+                              End If
+                          End Sub, Sub() co.Press("RibbonButton51"))
+
+        Dim report = Company.ReportText(Sub(f)
+                                            If TypeOf f Is PR_VacationAndSickReport AndAlso f.Tag Is Nothing Then
+                                                f.Tag = "chosen"
+                                                Dim vs = DirectCast(f, PR_VacationAndSickReport)
+                                                vs.c1DateEdit1.Text = "12/31/2026"
+                                                Company.Later(f, vs.ActOk)
+                                            ElseIf TypeOf f Is PR_VacationAndSickReport Then
+                                                f.Close()
+                                            End If
+                                        End Sub, Sub() co.Press("RibbonButton40"))
+        Assert.Contains("101 | Lee, Ann | 40:0 | 0:0 | 40:0 | 0:0 | 0:0 | 0:0", report)
+    End Sub
 End Class
