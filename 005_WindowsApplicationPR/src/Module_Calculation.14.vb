@@ -55,8 +55,10 @@ Partial Module Module_Calculation
                                 End If
                             End If
                         Case PR_Subject.State_Withholding
-                            ' State is checked for Nothing before it is compared with strState.
-                            If Not IsNothing(recitem.State) AndAlso recitem.State = strState Then
+                            ' State is checked for Nothing before it is compared with strState. The deposit
+                            ' screen keeps the state's code and a form may ask by its name: either matches
+                            ' (an empty strState matches no state's deposit).
+                            If Not IsNothing(recitem.State) AndAlso IsSameState(strState, recitem.State) Then
                                 If recitem.IdDescription = PR_TaxDepositTypeDefault._State_Withholding Or recitem.IdDescription = PR_TaxDepositTypeDefault._State_Electronic_Deposit Then
                                     If recitem.Quarter >= intQuarter1 And recitem.Quarter <= intQuarter2 Then
                                         decDepositPaid += recitem.TaxAmount
@@ -64,7 +66,7 @@ Partial Module Module_Calculation
                                 End If
                             End If
                         Case PR_Subject.State_Unemployment
-                            If Not IsNothing(recitem.State) AndAlso recitem.State = strState Then
+                            If Not IsNothing(recitem.State) AndAlso IsSameState(strState, recitem.State) Then
                                 If recitem.IdDescription = PR_TaxDepositTypeDefault._SUI Then
                                     If recitem.Quarter >= intQuarter1 And recitem.Quarter <= intQuarter2 Then
                                         decDepositPaid += recitem.TaxAmount
@@ -72,7 +74,7 @@ Partial Module Module_Calculation
                                 End If
                             End If
                         Case PR_Subject.State_Other  'MISCSIT, MISCSUI, PFML, 
-                            If Not IsNothing(recitem.State) AndAlso recitem.State = strState Then
+                            If Not IsNothing(recitem.State) AndAlso IsSameState(strState, recitem.State) Then
                                 If recitem.IdDescription = PR_TaxDepositTypeDefault._State_Other Then
                                     If recitem.Quarter >= intQuarter1 And recitem.Quarter <= intQuarter2 Then
                                         decDepositPaid += recitem.TaxAmount
@@ -80,7 +82,7 @@ Partial Module Module_Calculation
                                 End If
                             End If
                         Case PR_Subject.State_Local
-                            If Not IsNothing(recitem.State) AndAlso recitem.State = strState Then
+                            If Not IsNothing(recitem.State) AndAlso IsSameState(strState, recitem.State) Then
                                 If recitem.IdDescription = PR_TaxDepositTypeDefault._State_Local Then
                                     If recitem.Quarter >= intQuarter1 And recitem.Quarter <= intQuarter2 Then
                                         decDepositPaid += recitem.TaxAmount
@@ -88,7 +90,7 @@ Partial Module Module_Calculation
                                 End If
                             End If
                         Case PR_Subject.State_OtherLocal
-                            If Not IsNothing(recitem.State) AndAlso recitem.State = strState Then
+                            If Not IsNothing(recitem.State) AndAlso IsSameState(strState, recitem.State) Then
                                 If recitem.IdDescription = PR_TaxDepositTypeDefault._State_OtherLocal Then
                                     If recitem.Quarter >= intQuarter1 And recitem.Quarter <= intQuarter2 Then
                                         decDepositPaid += recitem.TaxAmount
@@ -96,7 +98,7 @@ Partial Module Module_Calculation
                                 End If
                             End If
                         Case PR_Subject.Other_Employment_Tax
-                            If Not IsNothing(recitem.State) AndAlso recitem.State = strState Then
+                            If Not IsNothing(recitem.State) AndAlso IsSameState(strState, recitem.State) Then
                                 If recitem.IdDescription = PR_TaxDepositTypeDefault._OtherEmploymentTax Then
                                     If recitem.Quarter >= intQuarter1 And recitem.Quarter <= intQuarter2 Then
                                         decDepositPaid += recitem.TaxAmount
@@ -108,7 +110,7 @@ Partial Module Module_Calculation
                                 decDepositPaid += recitem.TaxAmount
                             End If
                         Case PR_Subject.State_Family_Leave
-                            If Not IsNothing(recitem.State) AndAlso recitem.State = strState Then
+                            If Not IsNothing(recitem.State) AndAlso IsSameState(strState, recitem.State) Then
                                 ' The family leave ID is looked up only once, at the first row of
                                 ' the requested state. It is then kept in the parameter, which is
                                 ' ByVal, so the caller's value does not change.

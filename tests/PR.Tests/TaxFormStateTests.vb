@@ -199,6 +199,57 @@ Public Class TaxFormStateTests
         Assert.Contains("Sample Payroll Co", text)
     End Sub
 
+    ''' <summary>
+    ''' New York's NYS-45 (the state tab gives the state's name) takes the quarter's state
+    ''' withholding deposit, entered on the tax deposit screen (whose state list gives the code), off
+    ''' the tax withheld.
+    ''' </summary>
+    <Fact>
+    Public Sub NewYorkNYS45_SubtractsTheStateDepositOfTheDepositScreen()
+        Dim rivera = co.AddEmployee("1", "Rivera", "NY")
+        co.AddCheck(rivera, New Date(2024, 5, 15), 4000D, "NY", (PR_DeductionDefault._StateWT, 200D))
+        Using db = co.Context()
+            ' The bank account and payee other programs keep, and the deposit kinds the program's start adds.
+            db.Main_CheckingAccounts.InsertOnSubmit(New Main_CheckingAccounts With {.BankName = "First Bank", .AccountType = 1, .LastCheckNumber = 1000})
+            db.PR_TaxDepositPayeeInformation.InsertOnSubmit(New PR_TaxDepositPayeeInformation With {.PayeeName = "NYS Tax Department", .AddressLine1 = "", .AddressLine2 = "", .AddressLine3 = ""})
+            For Each t In {(27, "Federal Tax Deposit"), (31, "State Withholding"), (35, "Local Tax"), (38, "Federal Electronic Deposit")}
+                db.ExecuteCommand("INSERT INTO PR_Descriptions (Id, CodeID, Description) VALUES ({0}, 3, {1})", t.Item1, t.Item2)
+            Next
+            db.SubmitChanges()
+        End Using
+        Dim deposits = DirectCast(GetType(MainFormPR).GetProperty("ActPR_TaxDeposit", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(co.Main), C1.Win.C1Ribbon.RibbonItem)
+        Company.Answering(Sub(f)
+                              If Company.AnswerYes(f) Then Return
+                              If TypeOf f Is PR_TaxDeposit AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "adding"
+                                  f.BeginInvoke(New Action(Sub() GetType(PR_TaxDeposit).GetMethod("ActAdd_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {f, EventArgs.Empty})))
+                              ElseIf TypeOf f Is PR_AddNewTaxDeposit AndAlso f.Tag Is Nothing Then
+                                  f.Tag = "typed"
+                                  Dim dep = DirectCast(f, PR_AddNewTaxDeposit)
+                                  dep.C1DateEdit1.Value = New Date(2024, 6, 14)
+                                  dep.ComboBox2.Text = "2024"
+                                  dep.ComboBox3.SelectedIndex = 1
+                                  dep.ComboBox1.SelectedValue = CLng(PR_TaxDepositTypeDefault._State_Withholding)
+                                  dep.ComboBox5.SelectedItem = "NY"
+                                  dep.C1Combo1.SelectedIndex = 0
+                                  dep.TextBox2.Focus()
+                                  dep.TextBox2.Text = "150.00"
+                                  dep.TextBox1.Focus()
+                                  Company.Later(f, dep.ActOK)
+                              ElseIf TypeOf f Is PR_TaxDeposit AndAlso co.Context().PR_TaxInformation.Any Then
+                                  f.Close()
+                              End If
+                          End Sub, Sub() GetType(C1.Win.C1Ribbon.RibbonItem).GetMethod("PerformClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(deposits, Nothing))
+
+        Dim shown As String() = Nothing
+        OpenReturn("New York", 0, 2024, 2, Sub(f)
+                                                shown = TaxFormCompany.Shown(f, "TextBox25", "TextBox27", "TextBox29")
+                                                f.BeginInvoke(Sub() f.Close())
+                                            End Sub)
+        ' Withheld, deposited, balance due.
+        Assert.Equal({"200.00", "150.00", "50.00"}, shown)
+    End Sub
+
     ''' <summary>Virginia's VA-15: the company and year it shows and the amounts typed into it are printed to PDF.</summary>
     <Fact>
     Public Sub VirginiaVA15_PrintsTheCompanyAndTheAmountsTyped()
