@@ -29,7 +29,7 @@ Public Class JobTests
         GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    Private Shared Sub Check(ByVal grid As C1FlexGrid, ByVal row As Integer, ByVal col As Integer)
+    Friend Shared Sub Check(ByVal grid As C1FlexGrid, ByVal row As Integer, ByVal col As Integer)
         GetType(C1FlexGrid).GetMethod("ToggleCheck", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {row, col})
     End Sub
 
