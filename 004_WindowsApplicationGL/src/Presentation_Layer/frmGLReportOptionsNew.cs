@@ -223,7 +223,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
             cmbStartAtAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbStartAtAccountNumber.ValueMember = "accountNumber";
-            cmbStartAtAccountNumber.DisplayMember = "accountName";
+            cmbStartAtAccountNumber.DisplayMember = "accountNumber";
             cmbStartAtAccountNumber.ColumnHeaders = false;
             cmbStartAtAccountNumber.ExtendRightColumn = true;
             int width1 = getDropDownWidthCol1(cmbStartAtAccountNumber, "accountNumber");
@@ -246,7 +246,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
             cmbEndAtAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbEndAtAccountNumber.ValueMember = "accountNumber";
-            cmbEndAtAccountNumber.DisplayMember = "accountName";
+            cmbEndAtAccountNumber.DisplayMember = "accountNumber";
             cmbEndAtAccountNumber.ColumnHeaders = false;
             cmbEndAtAccountNumber.ExtendRightColumn = true;
             int width1 = getDropDownWidthCol1(cmbEndAtAccountNumber, "accountNumber");
