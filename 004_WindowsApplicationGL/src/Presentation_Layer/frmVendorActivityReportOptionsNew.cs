@@ -104,8 +104,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         
         private void initCmbVendorId()
         {
-            // The vendors are sorted by vendorID. The list shows vendorName and stores vendorID as
-            // the value.
+            // The vendors are sorted by vendorID. The box shows the vendorID it stores as the
+            // value, the code the checks below compare.
             vendors = glc.populateMainVendors();
             vendors = vendors.OrderBy(i => i.vendorID).ToList();
             cmbVendorId.DataSource = vendors;
@@ -124,7 +124,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbVendorId.Splits[0].DisplayColumns["createDate"].Visible = false;
             cmbVendorId.Splits[0].DisplayColumns["changeDate"].Visible = false;
             cmbVendorId.ValueMember = "vendorID";
-            cmbVendorId.DisplayMember = "vendorName";
+            cmbVendorId.DisplayMember = "vendorID";
             cmbVendorId.ColumnHeaders = false;
             cmbVendorId.ExtendRightColumn = true;
 
