@@ -92,7 +92,7 @@ namespace WindowsApplication_GL.Business_Layer
                         credit = r.d.Credit ?? false,
                         cleared = r.d.Cleared ?? false,
                         idAccount = r.c.Id,
-                        idDept = GetIdDept(r.d.IdDepartment),
+                        idDept = r.d.IdDepartment ?? 0,
                         accountNumber = (float)(r.c.AccountNumber ?? 0),
                         accountName = r.c.AccountName ?? string.Empty,
                         accountType = r.c.AccountType ?? 0,
