@@ -539,7 +539,7 @@ namespace WindowsApplication_GL
 
     enum eFieldsDebit
     {
-        VendorId, VendorDesc, AccountNumber, AccountName, Department
+        vendorID, vendorDescription, accountNumber, accountName, dept
     }
 
     namespace Presentation_Layer

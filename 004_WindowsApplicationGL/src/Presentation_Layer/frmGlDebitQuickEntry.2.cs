@@ -85,7 +85,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (vendorId == string.Empty)
             {
                 if (keyPress)
-                    grd.Select(grd.Row, grd.Cols["Description"].Index);
+                    grd.Select(grd.Row, grd.Cols["vendorDescription"].Index);
                 else
                     grd.Select(grd.Row, grd.Cols["VendorId"].Index);
                 return;
@@ -95,17 +95,17 @@ namespace WindowsApplication_GL.Presentation_Layer
                 vendors.Find(
                     delegate (WindowsApplication_GL.Business_Layer.MainVendorTable obj)
                     {
-                        // vendorId must be numeric here, or int.Parse throws.
-                        return (obj.id == int.Parse(vendorId));
+                        // The typed text is the vendor's code, as the vendor combo shows it.
+                        return (obj.vendorID == vendorId);
                     }
                 );
 
             if (mvt != null)
             {
-                grd[grd.Row, "VendorNumber"] = mvt.vendorID;
-                grd[grd.Row, "VendorName"] = mvt.vendorName;
+                grd[grd.Row, "vendorID"] = mvt.vendorID;
+                grd[grd.Row, "vendorDescription"] = mvt.vendorName;
                 grd[grd.Row, "VendorPK"] = mvt.id;
-                grd.Select(grd.Row, grd.Cols["CheckNumber"].Index);
+                grd.Select(grd.Row, grd.Cols["invNo"].Index);
 
                 accountsFromVendor(
                     mvt.id // Remove old accounts and show new accounts.
@@ -145,22 +145,21 @@ namespace WindowsApplication_GL.Presentation_Layer
                             vendors.Find(
                                 delegate (WindowsApplication_GL.Business_Layer.MainVendorTable obj)
                                 {
-                                    // The retry matches on vendorID while the first lookup matched
-                                    // on id, so the typed value must equal the new vendor's
-                                    // vendorID for the row to be filled; otherwise the row is left
-                                    // as it was.
+                                    // As the first lookup, the typed value must equal the new
+                                    // vendor's vendorID for the row to be filled; otherwise the row
+                                    // is left as it was.
                                     return (obj.vendorID == vendorId);
                                 }
                             );
                         if (mvt != null)
                         {
-                            grd[grd.Row, "VendorNumber"] =
+                            grd[grd.Row, "vendorID"] =
                                 mvt.vendorID;
-                            grd[grd.Row, "VendorName"] =
+                            grd[grd.Row, "vendorDescription"] =
                                 mvt.vendorName;
                             grd[grd.Row, "VendorPK"] =
                                 mvt.id;
-                            grd.Select(grd.Row, grd.Cols["CheckNumber"].Index);
+                            grd.Select(grd.Row, grd.Cols["invNo"].Index);
 
                             accountsFromVendor(
                                  mvt.id // Remove old accounts and show new accounts.
@@ -171,16 +170,16 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         // A cancelled add clears the vendor cells and sets VendorPK to 0, which
                         // leaves the row with no vendor.
-                        grd[grd.Row, "VendorNumber"] = string.Empty;
-                        grd[grd.Row, "VendorName"] = string.Empty;
+                        grd[grd.Row, "vendorID"] = string.Empty;
+                        grd[grd.Row, "vendorDescription"] = string.Empty;
                         grd[grd.Row, "VendorPK"] = 0;
                         grd.Select(grd.Row, grd.Cols["VendorId"].Index);
                     }
                 }
                 else
                 {
-                    grd[grd.Row, "VendorNumber"] = string.Empty;
-                    grd[grd.Row, "VendorName"] = string.Empty;
+                    grd[grd.Row, "vendorID"] = string.Empty;
+                    grd[grd.Row, "vendorDescription"] = string.Empty;
                     grd[grd.Row, "VendorPK"] = 0;
                     grd.Select(grd.Row, grd.Cols["VendorId"].Index);
                 }
@@ -250,10 +249,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (mvt != null)
             {
-                grd[grd.Row, "VendorNumber"] = mvt.vendorID;
-                grd[grd.Row, "VendorName"] = mvt.vendorName;
+                grd[grd.Row, "vendorID"] = mvt.vendorID;
+                grd[grd.Row, "vendorDescription"] = mvt.vendorName;
                 grd[grd.Row, "VendorPK"] = mvt.id;
-                grd.Select(grd.Row, grd.Cols["DocumentNumber"].Index);
+                grd.Select(grd.Row, grd.Cols["invNo"].Index);
 
                 accountsFromVendor(
                      mvt.id // Remove old accounts and show new accounts.
@@ -261,9 +260,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                grd[grd.Row, "VendorNumber"] = string.Empty;
-                grd[grd.Row, "VendorName"] = null;
-                grd.Select(grd.Row, grd.Cols["VendorNumber"].Index);
+                grd[grd.Row, "vendorID"] = string.Empty;
+                grd[grd.Row, "vendorDescription"] = null;
+                grd.Select(grd.Row, grd.Cols["vendorID"].Index);
             }
         }
 
@@ -277,7 +276,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // parse as an int, or int.Parse throws.
             for (int k = 1; k < grdDebit.Rows.Count; k++)
             {
-                checkStr = (string)grdDebit.GetData(k, "CheckNumber");
+                checkStr = (string)grdDebit.GetData(k, "invNo");
                 if (checkStr != string.Empty && checkStr != null)
                 {
                     if (num < int.Parse(checkStr))
@@ -298,7 +297,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // makes int.Parse throw.
             for (int k = 1; k < grdDebit.Rows.Count; k++)
             {
-                itemStr = (string)grdDebit.GetData(k, "ItemNumber");
+                itemStr = (string)grdDebit.GetData(k, "checkNo");
                 if (itemStr != string.Empty && itemStr != null)
                 {
                     if (num < int.Parse(itemStr))
@@ -332,7 +331,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             string itemNumber = string.Empty;
             int rowIdx = 0;
 
-            itemNumber = (System.String)grd.GetData(grd.Row, "ItemNumber");
+            itemNumber = (System.String)grd.GetData(grd.Row, "checkNo");
             // "PP" copies the row above. On the first data row there is nothing to copy, so the
             // code is cleared and the cursor stays on ItemNumber.
             if (itemNumber == "PP")
@@ -343,8 +342,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    grd[grd.Row, "ItemNumber"] = String.Empty;
-                    grd.Select(grd.Row, grd.Cols["ItemNumber"].Index);
+                    grd[grd.Row, "checkNo"] = String.Empty;
+                    grd.Select(grd.Row, grd.Cols["checkNo"].Index);
                 }
                 return;
             }
@@ -376,9 +375,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (rowIdx != 0)
             {
-                grd[grd.Row, "CheckNoColumn"] = (System.String)grd.GetData(rowIdx, "CheckNoColumn");
-                grd[grd.Row, "CheckNumber"] = (System.String)grd.GetData(rowIdx, "CheckNumber");
-                grd[grd.Row, "Description"] = (System.String)grd.GetData(rowIdx, "Description");
+                grd[grd.Row, "invNo"] = (System.String)grd.GetData(rowIdx, "invNo");
+                grd[grd.Row, "invNo"] = (System.String)grd.GetData(rowIdx, "invNo");
+                grd[grd.Row, "vendorDescription"] = (System.String)grd.GetData(rowIdx, "vendorDescription");
                 if (grd[grd.Row, "Amount"] != null)
                     grd[grd.Row, "Amount"] = (global::System.Int64)grd.GetData(rowIdx, "Amount");
 
@@ -398,22 +397,22 @@ namespace WindowsApplication_GL.Presentation_Layer
                     int num = FindLargestCheckNumber();
                     if (num == 0)
                     {
-                        grd.Select(grd.Row, grd.Cols["CheckNumber"].Index);
+                        grd.Select(grd.Row, grd.Cols["invNo"].Index);
                         return;
                     }
                     num++;
-                    grd[grd.Row, "CheckNumber"] = num.ToString();
-                    grd.Select(grd.Row, grd.Cols["Description"].Index);
+                    grd[grd.Row, "invNo"] = num.ToString();
+                    grd.Select(grd.Row, grd.Cols["vendorDescription"].Index);
                     return;
                 }
             }
 
-            grd.Select(grd.Row, grd.Cols["CheckNumber"].Index);
+            grd.Select(grd.Row, grd.Cols["invNo"].Index);
         }
 
         private void checkNoColHandler(C1.Win.C1FlexGrid.C1FlexGrid grd)
         {
-            grd.Select(grd.Row, grd.Cols["Description"].Index);
+            grd.Select(grd.Row, grd.Cols["vendorDescription"].Index);
         }
         #endregion // Private Methods
     }

@@ -24,22 +24,22 @@ namespace WindowsApplication_GL.Presentation_Layer
                 WindowsApplication_GL.Business_Layer.MainDepartmentsTable mdt = depts.Find(delegate(WindowsApplication_GL.Business_Layer.MainDepartmentsTable x) { return x.departmentID == deptId; });
                 if (mdt != null)
                 {
-                    grd[grd.Row, "departmentID"] = mdt.departmentID;
+                    grd[grd.Row, "dept"] = mdt.departmentID;
                     grd[grd.Row, "deptId"] = mdt.id;
                     // Item numbers are given once, the first time a row is completed, so
                     // reentering a department keeps the row's existing number. A new row gets the
                     // largest number plus one, e.g. 7 becomes 8.
-                    string help = (string)grd.GetData(grd.Row, "items");
+                    string help = (string)grd.GetData(grd.Row, "checkNo");
 
                     if (help == null)
                     {
                         int largestItemNumber;
                         largestItemNumber = FindLargestItemNumber();
                         largestItemNumber += 1;
-                        grd[grd.Row, "items"] = largestItemNumber.ToString();
+                        grd[grd.Row, "checkNo"] = largestItemNumber.ToString();
                     }
 
-                    grd.Select(grd.Row + 1, grd.Cols["Account #"].Index); // move down one row and set to account number cell
+                    grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index); // move down one row and set to account number cell
                 }
                 else
                 {
@@ -50,18 +50,18 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                grd[grd.Row, "departmentID"] = string.Empty;
-                string help = (string)grd.GetData(grd.Row, "items");
+                grd[grd.Row, "dept"] = string.Empty;
+                string help = (string)grd.GetData(grd.Row, "checkNo");
 
                 if (help == null)
                 {
                     int largestItemNumber;
                     largestItemNumber = FindLargestItemNumber();
                     largestItemNumber += 1;
-                    grd[grd.Row, "items"] = largestItemNumber.ToString();
+                    grd[grd.Row, "checkNo"] = largestItemNumber.ToString();
                 }
 
-                grd.Select(grd.Row + 1, grd.Cols["Account #"].Index); // move down one row and set to account number cell
+                grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index); // move down one row and set to account number cell
             }
         }
 
@@ -73,9 +73,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             WindowsApplication_GL.Business_Layer.MainDepartmentsTable mdt = depts.Find(delegate(WindowsApplication_GL.Business_Layer.MainDepartmentsTable x) { return x.departmentID == department; });
             if (mdt != null)
             {
-                grd[grd.Row, "departmentID"] = mdt.departmentID;
+                grd[grd.Row, "dept"] = mdt.departmentID;
                 grd[grd.Row, "deptId"] = mdt.id;
-                grd.Select(grd.Row + 1, grd.Cols["Account #"].Index); // move down one row and set to account number cell
+                grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index); // move down one row and set to account number cell
             }
         }
         #endregion
@@ -218,17 +218,17 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // skipped.
                 if (depts.Count == 0)
                 {
-                   string help = (string)grd.GetData(grd.Row, "items");
+                   string help = (string)grd.GetData(grd.Row, "checkNo");
 
                    if (help == null)
                    {
                        int largestItemNumber;
                        largestItemNumber = FindLargestItemNumber();
                        largestItemNumber += 1;
-                       grd[grd.Row, "items"] = largestItemNumber.ToString();
+                       grd[grd.Row, "checkNo"] = largestItemNumber.ToString();
                    }
 
-                   grd.Select(grd.Row + 1, grd.Cols["Account #"].Index); // move down one row and set to account number cell
+                   grd.Select(grd.Row + 1, grd.Cols["accountNumber"].Index); // move down one row and set to account number cell
                 }
                
                 else
@@ -291,7 +291,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 MessageBox.Show("Please enter only valid account number within range selected prior to data entry!",
                                         "Enter only valid account number", MessageBoxButtons.OK, MessageBoxIcon.Error);
-                grd.Select(grd.Row, grd.Cols["Account #"].Index); // Account Number Cell
+                grd.Select(grd.Row, grd.Cols["accountNumber"].Index); // Account Number Cell
                 return;
             }
 
@@ -301,9 +301,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (coat != null)
             {
-                grd[grd.Row, "Account Number"] = coat.accountNumber;   // normal account number (NNNN-NNN)
-                grd[grd.Row, "Account Name"] = coat.accountName;
-                grd[grd.Row, "coaId"] = coat.id;
+                grd[grd.Row, "accountNumber"] = coat.accountNumber;   // normal account number (NNNN-NNN)
+                grd[grd.Row, "accountName"] = coat.accountName;
+                grd[grd.Row, "accountId"] = coat.id;
                 grd.Select(grd.Row, grd.Cols["Amount"].Index); // Amount Cell
             }
             else
@@ -332,22 +332,22 @@ namespace WindowsApplication_GL.Presentation_Layer
                         WindowsApplication_GL.Business_Layer.ChartOfAccountsTable cot = coas.Find(delegate(WindowsApplication_GL.Business_Layer.ChartOfAccountsTable x) { return x.accountNumber == accountNumber; });
                         if (cot != null)
                         {
-                            grd[grd.Row, "Account Number"] = cot.accountNumber;   // normal account number (NNNN-NNN)
-                            grd[grd.Row, "Account Name"] = cot.accountName;
-                            grd[grd.Row, "coaId"] = cot.id;
+                            grd[grd.Row, "accountNumber"] = cot.accountNumber;   // normal account number (NNNN-NNN)
+                            grd[grd.Row, "accountName"] = cot.accountName;
+                            grd[grd.Row, "accountId"] = cot.id;
                             grd.Select(grd.Row, grd.Cols["Amount"].Index); // Amount Cell
                         }
                     }
                     else
                     {
-                        grd[grd.Row, "Account Number"] = string.Empty;
-                        grd.Select(grd.Row, grd.Cols["Account Number"].Index); // Account Number Cell
+                        grd[grd.Row, "accountNumber"] = string.Empty;
+                        grd.Select(grd.Row, grd.Cols["accountNumber"].Index); // Account Number Cell
                     }
                 }
                 else
                 {
-                    grd[grd.Row, "Account Number"] = string.Empty;
-                    grd.Select(grd.Row, grd.Cols["Account Number"].Index); // Account Number Cell
+                    grd[grd.Row, "accountNumber"] = string.Empty;
+                    grd.Select(grd.Row, grd.Cols["accountNumber"].Index); // Account Number Cell
                 }
             }
         }

@@ -28,7 +28,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
                 return true;
             } else if ( cmbCashAccountNumber.Text != "") {
                 coa = coasCash.Find( delegate( ChartOfAccountsTable tablecoa ) {
-                    return tablecoa.accountNumber.Equals( cmbCashAccountNumber.Text );
+                    return tablecoa.accountNumber.ToString( ).Equals( cmbCashAccountNumber.Text );
                 } );
                 if ( coa == null ) {
                     MessageBox.Show( "Cash Account Number cannot be null. \n" +
@@ -130,10 +130,11 @@ namespace WindowsApplication_GL.Presentation_Layer {
                     entry.idCoa = ( Int64 ) grdDebit.GetData( i, 3 );
                     amount = grdDebit[ i, 4 ].ToString( );
                     // A value shown in accounting style with parentheses is read as negative.
-                    // "(12.50)" becomes "-12.50" before Decimal.Parse.
+                    // "(12.50)" becomes "-12.50" before Decimal.Parse, which reads the currency
+                    // text the amount column holds ("$12.50").
                     if ( amount.Contains( "(" ) )
                         amount = "-" + amount.Split( new Char[] { '(', ')' } )[ 1 ];
-                    entry.amount = Decimal.Parse( amount );
+                    entry.amount = Decimal.Parse( amount, System.Globalization.NumberStyles.Currency );
                     if ( grdDebit[ i, 2 ] != null )
                         entry.idDept = ( Int64 ) grdDebit.GetData( i, 2 );
                     tableEntries.Add( entry );
@@ -168,7 +169,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
             // The cash account is looked up again by number. It was already checked in
             // isCmbCashAccountNumberInvalid before saving.
             ChartOfAccountsTable coa = coasCash.Find( delegate( ChartOfAccountsTable table ) {
-                return table.accountNumber.Equals( cmbCashAccountNumber.Text );
+                return table.accountNumber.ToString( ).Equals( cmbCashAccountNumber.Text );
             } );
             if ( coa != null )
                 detCredit.idAccount = coa.id;
@@ -392,7 +393,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
                     // close date. For a close date of 30 June 2023, nextStartDate is 1 July 2022,
                     // lastStartDate is 1 July 2021 and lastEndDate is 30 June 2022.
                     Int32 monthNextStartDate = glYearEndClose.date.Value.Month + 1;
-                    if ( monthNextStartDate == 12 )
+                    if ( monthNextStartDate == 13 )
                         monthNextStartDate = 1;
                     DateTime? nextStartDate = new DateTime( glYearEndClose.date.Value.Year - 1, monthNextStartDate, 1 );
 
@@ -419,8 +420,8 @@ namespace WindowsApplication_GL.Presentation_Layer {
             addRows( grdDebit, 1 );
             txtDebitTotalAmount.Text = "0.00";
             grdDebit.Focus( );
-            // Focus returns to the ACOId column of the new first row.
-            grdDebit.Select( 1, grdDebit.Cols[ "ACOId" ].Index );
+            // Focus returns to the item column of the new first row.
+            grdDebit.Select( 1, grdDebit.Cols[ "checkNo" ].Index );
         }
         #endregion
     }

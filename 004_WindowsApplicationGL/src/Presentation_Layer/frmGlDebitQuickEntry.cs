@@ -68,11 +68,11 @@ namespace WindowsApplication_GL.Presentation_Layer
         {           
             // The grid columns are found by the names of the eFieldsDebit members, so renaming a
             // member or a column breaks this lookup.
-            grdDebit.Cols[eFieldsDebit.VendorId.ToString()].Editor = cmbVendorId;
-            grdDebit.Cols[eFieldsDebit.VendorDesc.ToString()].Editor = cmbVendorDescription;
-            grdDebit.Cols[eFieldsDebit.AccountNumber.ToString()].Editor = cmbAccountNumber;
-            grdDebit.Cols[eFieldsDebit.AccountName.ToString()].Editor = cmbAccountName;
-            grdDebit.Cols[eFieldsDebit.Department.ToString()].Editor = cmbDept;
+            grdDebit.Cols[eFieldsDebit.vendorID.ToString()].Editor = cmbVendorId;
+            grdDebit.Cols[eFieldsDebit.vendorDescription.ToString()].Editor = cmbVendorDescription;
+            grdDebit.Cols[eFieldsDebit.accountNumber.ToString()].Editor = cmbAccountNumber;
+            grdDebit.Cols[eFieldsDebit.accountName.ToString()].Editor = cmbAccountName;
+            grdDebit.Cols[eFieldsDebit.dept.ToString()].Editor = cmbDept;
         }
 
         #endregion
@@ -151,28 +151,29 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Every column but the ones used for value and display is hidden, and this combo shows
             // no header row.
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountName.ToString()].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.DepartmentNumber.ToString()].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.Description.ToString()].Visible = false;
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.Balance.ToString()].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
 
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Style.HorizontalAlignment = AlignHorzEnum.General;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.General;
 
-            cmbCashAccountNumber.ValueMember = eChartOfAccountsData.AccountNumber.ToString();
+            cmbCashAccountNumber.ValueMember = "accountNumber";
             // The value and the text shown are both the account number, and the description is
             // shown beside it when the list is open.
-            cmbCashAccountNumber.DisplayMember = eChartOfAccountsData.AccountNumber.ToString();
+            cmbCashAccountNumber.DisplayMember = "accountNumber";
 
             cmbCashAccountNumber.ColumnHeaders = false;
             cmbCashAccountNumber.ExtendRightColumn = true;
 
             //This call must be made after combo has been populated
-            int Number_Width = getDropDownWidthCol1(cmbCashAccountNumber, eChartOfAccountsData.AccountNumber.ToString());
-            int Description_Width = getDropDownWidthCol2(cmbCashAccountNumber, eChartOfAccountsData.Description.ToString());
+            int Number_Width = getDropDownWidthCol1(cmbCashAccountNumber, "accountNumber");
+            int Description_Width = getDropDownWidthCol2(cmbCashAccountNumber, "accountName");
 
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Width = Number_Width;
-            cmbCashAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.Description.ToString()].Width = Description_Width;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = Number_Width;
+            cmbCashAccountNumber.Splits[0].DisplayColumns["accountName"].Width = Description_Width;
 
             // The drop-down is exactly as wide as the two measured columns together, so nothing is
             // cut off and there is no empty space.
@@ -187,27 +188,28 @@ namespace WindowsApplication_GL.Presentation_Layer
             // again after this binding.
             cmbCashAccountName.DataSource = coasCash;
 
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.AccountName.ToString()].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.DepartmentNumber.ToString()].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.ActiveStatus.ToString()].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.Balance.ToString()].Visible = false;
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.GroupAccounts.ToString()].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
 
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Style.HorizontalAlignment = AlignHorzEnum.General;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.General;
 
-            cmbCashAccountName.ValueMember = eChartOfAccountsData.AccountNumber.ToString();
+            cmbCashAccountName.ValueMember = "accountNumber";
             // The value is still the account number, so either cash combo can set the other by the
             // same key.
-            cmbCashAccountName.DisplayMember = eChartOfAccountsData.Description.ToString();
+            cmbCashAccountName.DisplayMember = "accountName";
 
             cmbCashAccountName.ColumnHeaders = false;
             cmbCashAccountName.ExtendRightColumn = true;
 
             //This call must be made after combo has been populated and sorted
-            int Description_Width = getDropDownWidthCol2(cmbCashAccountName, eChartOfAccountsData.Description.ToString());
+            int Description_Width = getDropDownWidthCol2(cmbCashAccountName, "accountName");
 
-            cmbCashAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.Description.ToString()].Width = Description_Width;
+            cmbCashAccountName.Splits[0].DisplayColumns["accountName"].Width = Description_Width;
 
             // Only the description is shown in this list, so the drop-down width is that one
             // column.
@@ -233,29 +235,32 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 cmbVendorId.BackColor = System.Drawing.Color.White;
 
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.AddressNumber.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.Name.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.CheckName.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.AddressLine1.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.AddressLine2.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.City.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.ZIPCode.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.EIN.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.State.ToString()].Visible = false;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.VendorID.ToString()].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["comments"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["federalId"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["type1099"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["id"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["createDate"].Visible = false;
+                cmbVendorId.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
-                cmbVendorId.ValueMember = eMainVendorData.AddressNumber.ToString();
-                cmbVendorId.DisplayMember = eMainVendorData.AddressNumber.ToString();
+                cmbVendorId.ValueMember = "vendorID";
+                cmbVendorId.DisplayMember = "vendorID";
 
                 cmbVendorId.ColumnHeaders = false;
                 cmbVendorId.ExtendRightColumn = true;
 
                 //This call must be made after combo has been populated
-                int Number_Width = getDropDownWidthCol1(cmbVendorId, eMainVendorData.AddressNumber.ToString());
-                int Description_Width = getDropDownWidthCol2(cmbVendorId, eMainVendorData.Name.ToString());
+                int Number_Width = getDropDownWidthCol1(cmbVendorId, "vendorID");
+                int Description_Width = getDropDownWidthCol2(cmbVendorId, "vendorName");
 
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.AddressNumber.ToString()].Width = Number_Width;
-                cmbVendorId.Splits[0].DisplayColumns[eMainVendorData.Name.ToString()].Width = Description_Width;
+                cmbVendorId.Splits[0].DisplayColumns["vendorID"].Width = Number_Width;
+                cmbVendorId.Splits[0].DisplayColumns["vendorName"].Width = Description_Width;
 
                 cmbVendorId.DropDownWidth = Number_Width + Description_Width;
             }
@@ -278,33 +283,35 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 cmbVendorDescription.BackColor = System.Drawing.Color.White;
 
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.AddressNumber.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.Name.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.CheckName.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.AddressLine1.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.AddressLine2.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.City.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.ZIPCode.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.EIN.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.State.ToString()].Visible = false;
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.VendorID.ToString()].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["comments"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["federalId"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["paymentTerms"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["discountPercentage"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["numberOfDaysForDiscount"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["type1099"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["boxNumber1099"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["id"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["idAddressInfo"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["activeVendor"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["createDate"].Visible = false;
+                cmbVendorDescription.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
-                // AddressNumber is hidden here a second time; it makes no difference to the
-                // result.
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.AddressNumber.ToString()].Visible = false;
+                // The vendor code is hidden, so the list shows the names only.
+                cmbVendorDescription.Splits[0].DisplayColumns["vendorID"].Visible = false;
 
-                cmbVendorDescription.ValueMember = eMainVendorData.AddressNumber.ToString();
-                // Vendors are keyed by AddressNumber in both vendor combos, so choosing by name or
-                // by number gives the same value.
-                cmbVendorDescription.DisplayMember = eMainVendorData.Name.ToString();
+                cmbVendorDescription.ValueMember = "vendorID";
+                // Vendors are keyed by vendorID in both vendor combos, so choosing by name or
+                // by code gives the same value.
+                cmbVendorDescription.DisplayMember = "vendorName";
 
                 cmbVendorDescription.ColumnHeaders = false;
                 cmbVendorDescription.ExtendRightColumn = true;
 
                 //This call must be made after combo has been populated
-                int Description_Width = getDropDownWidthCol2(cmbVendorDescription, eMainVendorData.Name.ToString());           
+                int Description_Width = getDropDownWidthCol2(cmbVendorDescription, "vendorName");           
 
-                cmbVendorDescription.Splits[0].DisplayColumns[eMainVendorData.Name.ToString()].Width = Description_Width;
+                cmbVendorDescription.Splits[0].DisplayColumns["vendorName"].Width = Description_Width;
 
                 cmbVendorDescription.DropDownWidth = Description_Width;
             }
@@ -315,27 +322,28 @@ namespace WindowsApplication_GL.Presentation_Layer
             coas = glc.populateChartOfAccounts();
             cmbAccountNumber.DataSource = coas;
 
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountName.ToString()].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.DepartmentNumber.ToString()].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.Description.ToString()].Visible = false;
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.Balance.ToString()].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountType"].Visible = false;
 
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Style.HorizontalAlignment = AlignHorzEnum.General;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.General;
 
-            cmbAccountNumber.ValueMember = eChartOfAccountsData.AccountNumber.ToString();
-            cmbAccountNumber.DisplayMember = eChartOfAccountsData.AccountNumber.ToString();
+            cmbAccountNumber.ValueMember = "accountNumber";
+            cmbAccountNumber.DisplayMember = "accountNumber";
 
             //Turn off the column headers, by default all can be displayed without changing widths
             cmbAccountNumber.ColumnHeaders = false;
             cmbAccountNumber.ExtendRightColumn = true;
 
             //This call must be made after combo has been populated
-            int Number_Width = getDropDownWidthCol1(cmbAccountNumber, eChartOfAccountsData.AccountNumber.ToString());
-            int Description_Width = getDropDownWidthCol2(cmbAccountNumber, eChartOfAccountsData.Description.ToString());
+            int Number_Width = getDropDownWidthCol1(cmbAccountNumber, "accountNumber");
+            int Description_Width = getDropDownWidthCol2(cmbAccountNumber, "accountName");
 
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Width = Number_Width;
-            cmbAccountNumber.Splits[0].DisplayColumns[eChartOfAccountsData.Description.ToString()].Width = Description_Width;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountNumber"].Width = Number_Width;
+            cmbAccountNumber.Splits[0].DisplayColumns["accountName"].Width = Description_Width;
 
             cmbAccountNumber.DropDownWidth = Number_Width + Description_Width;
         }
@@ -350,25 +358,26 @@ namespace WindowsApplication_GL.Presentation_Layer
             coasAcctName = coas.OrderBy(chartOfAccount => chartOfAccount.accountName).ToList<ChartOfAccountsTable>();
             cmbAccountName.DataSource = coasAcctName;
 
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.AccountName.ToString()].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.DepartmentNumber.ToString()].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.ActiveStatus.ToString()].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.Balance.ToString()].Visible = false;
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.GroupAccounts.ToString()].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["idGroup"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountActive"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountCashFlow"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountConsolidateThru"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountType"].Visible = false;
+            cmbAccountName.Splits[0].DisplayColumns["accountNumber"].Visible = false;
 
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.AccountNumber.ToString()].Style.HorizontalAlignment = AlignHorzEnum.General;
+            cmbAccountName.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = AlignHorzEnum.General;
 
-            cmbAccountName.ValueMember = eChartOfAccountsData.AccountNumber.ToString();
-            cmbAccountName.DisplayMember = eChartOfAccountsData.Description.ToString();
+            cmbAccountName.ValueMember = "accountNumber";
+            cmbAccountName.DisplayMember = "accountName";
 
             cmbAccountName.ColumnHeaders = false;
             cmbAccountName.ExtendRightColumn = true;
 
             //This call must be made after combo has been populated and sorted
-            int Description_Width = getDropDownWidthCol2(cmbAccountName, eChartOfAccountsData.Description.ToString());
+            int Description_Width = getDropDownWidthCol2(cmbAccountName, "accountName");
 
-            cmbAccountName.Splits[0].DisplayColumns[eChartOfAccountsData.Description.ToString()].Width = Description_Width;
+            cmbAccountName.Splits[0].DisplayColumns["accountName"].Width = Description_Width;
 
             cmbAccountName.DropDownWidth = Description_Width;
         }
@@ -382,24 +391,26 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             cmbDept.DataSource = depts;
 
-            cmbDept.Splits[0].DisplayColumns[eMainDepartmentData.DepartmentNumber.ToString()].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["id"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["createDate"].Visible = false;
+            cmbDept.Splits[0].DisplayColumns["changeDate"].Visible = false;
 
-            cmbDept.Splits[0].DisplayColumns[eMainDepartmentData.DepartmentNumber.ToString()].Style.HorizontalAlignment = AlignHorzEnum.General;
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Style.HorizontalAlignment = AlignHorzEnum.General;
 
-            cmbDept.ValueMember = eMainDepartmentData.DepartmentNumber.ToString();
+            cmbDept.ValueMember = "departmentID";
             // Departments are chosen and shown by number, with the description beside it in the
             // open list.
-            cmbDept.DisplayMember = eMainDepartmentData.DepartmentNumber.ToString();
+            cmbDept.DisplayMember = "departmentID";
 
             cmbDept.ColumnHeaders = false;
             cmbDept.ExtendRightColumn = true;
 
             //This call must be made after combo has been populated
-            int Number_Width = getDropDownWidthCol1(cmbDept, eMainDepartmentData.DepartmentNumber.ToString());
-            int Description_Width = getDropDownWidthCol2(cmbDept, eMainDepartmentData.Description.ToString());
+            int Number_Width = getDropDownWidthCol1(cmbDept, "departmentID");
+            int Description_Width = getDropDownWidthCol2(cmbDept, "departmentName");
 
-            cmbDept.Splits[0].DisplayColumns[eMainDepartmentData.DepartmentNumber.ToString()].Width = Number_Width;
-            cmbDept.Splits[0].DisplayColumns[eMainDepartmentData.Description.ToString()].Width = Description_Width;
+            cmbDept.Splits[0].DisplayColumns["departmentID"].Width = Number_Width;
+            cmbDept.Splits[0].DisplayColumns["departmentName"].Width = Description_Width;
 
             cmbDept.DropDownWidth = Number_Width + Description_Width;
         }
