@@ -206,9 +206,9 @@ namespace WindowsApplication_AP.Presentation_Layer
                 APController apController = new APController();
                 // This branch fixes the fiscal year end to December and records one year-end
                 // close. Choosing Yes skips both and opens ledger setup instead.
-                glSetup = apController.populateGLSetup();
+                glSetup = apController.populateGLSetup() ?? new GLSetup();
                 glSetup.businessYearEnd = "12";
-                apController.UpdateGLSetup(glSetup);
+                if (glSetup.id == 0) apController.SaveGLSetup(glSetup); else apController.UpdateGLSetup(glSetup);
                 saveYearEndClose();
             }
             this.DialogResult = System.Windows.Forms.DialogResult.OK;
