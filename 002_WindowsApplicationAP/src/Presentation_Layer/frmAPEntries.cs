@@ -870,7 +870,6 @@ namespace WindowsApplication_AP.Presentation_Layer
             // 
             // lblSelectEntries
             // 
-            lblSelectEntries.AutoSize = true;
             lblSelectEntries.BackColor = Color.Transparent;
             lblSelectEntries.Font = new Font(DefaultFont.FontFamily, 9F, FontStyle.Regular, GraphicsUnit.Point, 0);
             lblSelectEntries.Location = new Point(1118, 280);
