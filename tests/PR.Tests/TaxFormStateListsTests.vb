@@ -1,0 +1,41 @@
+Imports System.Windows.Forms
+Imports MelneRex.MelneRex
+Imports WindowsApplication_PR
+
+''' <summary>
+''' The state returns of 2025 on whose employee lists the forms' totals stand: New York's NYS-45,
+''' Illinois' UI-3/40 and Oregon's employee detail (OR-132) of the OQ, opened from the state tab.
+''' </summary>
+Public Class TaxFormStateListsTests
+    Implements IDisposable
+
+    Private ReadOnly co As New TaxFormCompany("Illinois,New York,Oregon")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        co.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' New York's NYS-45 of 2025 and later opens on the totals of its employee list (Part C) and
+    ''' prints the contributions at the state's rate and the employee's wages.
+    ''' </summary>
+    <Fact>
+    Public Sub NewYorkNYS45Of2026_Opens_AndPrintsTheContributionsAndTheEmployeesWages()
+        co.AddStateRates("NY", 2026, (1S, 4.1F), (2S, 13000.0F))
+        co.AddCheck(co.AddEmployee("1", "Rivera", "NY"), New Date(2026, 5, 15), 1000D, "NY")
+        co.ChoosePeriod(co.StateTab, 2026, 2)
+        Dim group = co.ChooseState("New York")
+
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of NY_NYS_45_25)(f)
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    f.Close()
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items(0)))
+
+        Assert.Contains("41.00", text)
+        ' Part C's line of the employee.
+        Assert.Matches("123-45-6789\s+RIVERA\s+ALEX[\s\S]*1,000.00", text)
+    End Sub
+End Class
