@@ -241,40 +241,37 @@ Module Module_IL
     ''' alone.
     ''' </summary>
     Friend Sub IL_AddEmployeeSUIInfo(ByRef fg1 As C1.Win.C1FlexGrid.C1FlexGrid, ByRef decTotalAmount As Decimal, datQuarterFirstDay As Date, datQuarterLastDay As Date)
-        Dim strState As String = g_strState
+        ' The employees' state is its postal code.
+        Dim strState As String = GetStateCode(g_strState)
         fg1.Clear(C1.Win.C1FlexGrid.ClearFlags.Content)
         ' Removing all rows lets Rows.Count - 1 address each newly added row.
         fg1.Rows.Count = 0
 
         Dim strWhere As String = String.Empty
 
+        ' The quarter's payroll checks (the key of their pay lines first) and their pay lines (pay or
+        ' pre-tax deduction by column 20, its description in column 19, amount in column 11), the pay
+        ' types' and pre-tax deductions' flags by description, and the employees, by the columns of
+        ' the data model's tables (as RI TX-17's employee detail reads them).
         'Report_Transaction
-        strWhere = "SELECT salary_employee.OUID, salary_employee.EmployeeName, salary_employee.MSG_EmployeeName, salary_employee.EmployeeNum, salary_employee.FirstName, salary_employee.LastName, salary_employee.MiddleName, salary_employee.MSG_FirstName, salary_employee.MSG_LastName, salary_employee.MSG_MiddleName, salary_employee.G_L_Number, salary_employee.MSG_G_L_Number, salary_employee.DateHired, salary_employee.DateTerminated," _
-                      & "salary_employee.EIC ,salary_report_transaction.HourTypeID, salary_employee.SS, salary_employee.City, salary_employee.State, salary_employee.ZipCode, salary_employee.EthnicBackground, salary_employee.EmployeeID, salary_employee.AccountNum, " _
-                      & "salary_report_transaction.TransAmount, salary_report_transaction.PaycodeID, salary_report_transaction.Transdate, salary_report_transaction.SecondaryAmount, salary_report_transaction.SUSA_City, salary_report_transaction.SUSA_State " _
-                      & "FROM salary_report_transaction INNER JOIN salary_employee ON salary_report_transaction.EmployeeNum = salary_employee.EmployeeNum " _
-                      & "WHERE salary_report_transaction.TransDate >= N'" & datQuarterFirstDay.ToShortDateString & "' AND salary_report_transaction.TransDate <= N'" & datQuarterLastDay.ToShortDateString & "' "
+        strWhere = "SELECT *, IdEmployee AS EmployeeNum, Id AS PaycodeID FROM Main_CheckRegister WHERE CheckType = 2 AND (CheckVoid IS NULL OR CheckVoid = 0) AND CheckDate >= @First AND CheckDate <= @Last"
 
-        Dim dt_report_transaction As DataTable = QueryDatabaseForTable("salary_report_transaction", strWhere)
+        Dim dt_report_transaction As DataTable = QueryQuarterForTable("salary_report_transaction", strWhere, datQuarterFirstDay, datQuarterLastDay)
 
         'AdvPayInfo
-        strWhere = "SELECT Sequence, Adv_PayInfoID, HoursIncluded, Advanced_PayTypeHourID FROM adv_paysetup " _
-                      & "WHERE TransDate >= N'" & datQuarterFirstDay.ToShortDateString & "' AND TransDate <= N'" & datQuarterLastDay.ToShortDateString & "' "
-        Dim dt_adv_paysetup As DataTable = QueryDatabaseForTable("adv_paysetup", strWhere)
+        strWhere = "SELECT p.*, p.PostID AS PaycodeID, p.Id AS Sequence FROM PR_PayInformation p INNER JOIN Main_CheckRegister c ON c.Id = p.PostID WHERE c.CheckType = 2 AND c.CheckDate >= @First AND c.CheckDate <= @Last"
+        Dim dt_adv_paysetup As DataTable = QueryQuarterForTable("adv_paysetup", strWhere, datQuarterFirstDay, datQuarterLastDay)
 
         'Illinois
-        strWhere = "SELECT Sequence, Include FROM salary_report_il"
+        strWhere = "SELECT *, IdDescription AS Adv_PayInfoID FROM PR_PayType"
         Dim dt_report_il As DataTable = QueryDatabaseForTable("salary_report_il", strWhere)
 
         'TypeHourInfo
-        strWhere = "SELECT Advanced_PayTypeHourID, Include,Hourtypeid FROM Typehours"
+        strWhere = "SELECT *, IdDescription AS Adv_PayInfoID FROM PR_PreTaxDeduction"
         Dim dt_typehours As DataTable = QueryDatabaseForTable("Typehours", strWhere)
 
         'Employeelist
-        strWhere = "SELECT salary_employee.SS," _
-                     & "salary_passwordtable.TerminationDate, salary_employee.EmployeeNum, salary_employee.MSG_EmployeeName, salary_employee.OUID, salary_employee.EmployeeName, salary_employee.G_L_Number, salary_employee.MSG_G_L_Number, salary_employee.State, salary_employee.SUITaxState2, salary_employee.EmployeeID, salary_passwordtable.State, salary_passwordtable.Is_Executive_Director, salary_passwordtable.MSG_Null " _
-                     & "FROM salary_employee  INNER JOIN salary_passwordtable ON salary_employee.EmployeeNum = salary_passwordtable.EmployeeNum " _
-                     & "ORDER BY salary_employee.EmployeeNum"
+        strWhere = "SELECT *, Id AS EmployeeNum FROM PR_EmployeeInfo ORDER BY Id"
 
         Dim dt_employeelist As DataTable = QueryDatabaseForTable("salary_employeelist", strWhere)
 
@@ -295,17 +292,14 @@ Module Module_IL
         Dim m_SM As New WELSANOR.MainSecurityManager
 
         'Employees
-        strWhere = "SELECT Salary_employee.LastName ,Salary_employee.FirstName, salary_employee.SS ,Salary_employee.MiddleName ,Salary_employee.MSG_LastName ,Salary_employee.MSG_FirstName ,salary_employee.MSG_MiddleName, " _
-                               & "salary_employee.MSG_EmployeeName, salary_employee.OUID, salary_employee.EmployeeName, " _
-                               & "Salary_employee.MSG_G_L_Number ,Salary_employee.EmployeeNum ,salary_employee.ProcessYear ,salary_employee.MSG_EmployeeName ,salary_employee.BoardMember " _
-                               & "FROM salary_employee WHERE ((salary_employee.TerminationDate IS NULL " _
-                               & "OR salary_employee.TerminationDate >= N'" & datQuarterFirstDay.ToShortDateString & "')) AND (salary_employee.IsAgency = 0 OR salary_employee.IsAgency is null) AND (salary_employee.DateHired <= N'" & datQuarterLastDay.ToShortDateString & "')"
+        strWhere = "SELECT Id AS EmployeeNum FROM PR_EmployeeInfo WHERE (DateOfTermination IS NULL OR DateOfTermination >= @First) AND DateHired <= @Last"
 
         ' The employee query keeps people not terminated before the quarter starts (null or
-        ' on/after the first day), not agency (IsAgency 0 or null), and hired on or before the
-        ' quarter's last day.
+        ' on/after the first day) and hired on or before the quarter's last day.
         Using cn As New SqlServerCe.SqlCeConnection(g_strConnectionString)
             Using cmd As New SqlServerCe.SqlCeCommand(strWhere, cn)
+                cmd.Parameters.AddWithValue("@First", datQuarterFirstDay)
+                cmd.Parameters.AddWithValue("@Last", datQuarterLastDay)
                 ' The Catch is empty, so any error ends the loop silently. The grid and
                 ' decTotalAmount keep whatever was added before it.
                 Try

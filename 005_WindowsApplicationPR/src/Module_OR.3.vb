@@ -45,7 +45,8 @@ Partial Module Module_OR
         Dim str_State As String
         Dim MSignment As WELSANOR.MainSecurityManager
 
-        str_State = g_strState
+        ' The employees' state is its postal code.
+        str_State = GetStateCode(g_strState)
         int_SUTransitTaxID = 0
 
         ' Every call starts from an empty grid, so rows from an earlier quarter are not kept.
@@ -54,27 +55,32 @@ Partial Module Module_OR
 
         strSql = String.Empty
 
-        ' Only payroll periods that lie wholly inside the quarter are counted. A period that
-        ' starts before the first day or ends after the last day is left out of every total.
-        strSql = "SELECT EmployeeNumber, SUM(Hours) AS [Total Hours] FROM tblPRHistory160 WHERE ('" & datQuarterFirstDay.ToShortDateString & "' <= StartPayrollDate AND '" & datQuarterLastDay.ToShortDateString & "' >= EndPayrollDate) GROUP BY EmployeeNumber"
-        tbl_EmployeeDetails = QueryDatabaseForTable(g_strConnectionString, strSql)
+        ' The data model's tables under the names this list reads: the pay lines of the quarter's
+        ' payroll checks (JobCode their description, OtherCompensation pay or pre-tax deduction, the
+        ' wage amounts their amount, the minutes their regular and overtime minutes), the checks'
+        ' deductions (TaxID their description), the pay types' and pre-tax deductions' unemployment
+        ' flags (Allocated, Hours; OtherCategory the tax method) and the employees (as RI TX-17's
+        ' employee detail reads them).
+        Dim strPayLines As String = "FROM PR_PayInformation p INNER JOIN Main_CheckRegister c ON c.Id = p.PostID WHERE c.CheckType = 2 AND (c.CheckVoid IS NULL OR c.CheckVoid = 0) AND c.CheckDate >= @First AND c.CheckDate <= @Last"
+        strSql = "SELECT c.IdEmployee AS EmployeeNumber, SUM(p.TotalAmount) AS [Total Hours] " & strPayLines & " GROUP BY c.IdEmployee"
+        tbl_EmployeeDetails = QueryQuarterForTable("tblPRHistory160", strSql, datQuarterFirstDay, datQuarterLastDay)
 
         'Get payroll history
-        strSql = "SELECT * FROM tblPRHistory160 WHERE ('" & datQuarterFirstDay.ToShortDateString & "' <= StartPayrollDate AND '" & datQuarterLastDay.ToShortDateString & "' >= EndPayrollDate) ORDER BY EmployeeNumber, JobCode"
-        tbl_PayrollHistoryDetails160 = QueryDatabaseForTable(g_strConnectionString, strSql)
+        strSql = "SELECT c.IdEmployee AS EmployeeNumber, p.IdDescription AS JobCode, p.IdDescription AS PayCode, p.PayType AS OtherCompensation, p.TotalAmount AS Category, p.TotalAmount AS TaxClassification, p.TotalAmount AS Hours, p.RegHours AS RegularMinutes, p.OTHours AS OvertimeMinutes " & strPayLines & " ORDER BY c.IdEmployee, p.IdDescription"
+        tbl_PayrollHistoryDetails160 = QueryQuarterForTable("tblPRHistory160", strSql, datQuarterFirstDay, datQuarterLastDay)
 
-        strSql = "SELECT * FROM tblPRHistoryTax WHERE ('" & datQuarterFirstDay.ToShortDateString & "' <= StartPayrollDate AND '" & datQuarterLastDay.ToShortDateString & "' >= EndPayrollDate) ORDER BY EmployeeNumber"
-        tbl_PayrollTaxDetails = QueryDatabaseForTable(g_strConnectionString, strSql)
+        strSql = "SELECT c.IdEmployee AS EmployeeNumber, d.IdDescription AS TaxID, d.Amount AS TaxAmount FROM PR_DeductionInformation d INNER JOIN Main_CheckRegister c ON c.Id = d.PostID WHERE c.CheckType = 2 AND (c.CheckVoid IS NULL OR c.CheckVoid = 0) AND c.CheckDate >= @First AND c.CheckDate <= @Last ORDER BY c.IdEmployee"
+        tbl_PayrollTaxDetails = QueryQuarterForTable("tblPRHistoryTax", strSql, datQuarterFirstDay, datQuarterLastDay)
 
-        strSql = "SELECT * FROM tblSupplyPickUP"
+        strSql = "SELECT IdDescription AS JobCode, SUI AS Allocated, SUI AS Hours FROM PR_PayType"
         tbl_PayrollHistoryDetails = QueryDatabaseForTable(g_strConnectionString, strSql)
 
         'Get payroll summary
-        strSql = "SELECT * FROM tblPRHistorySummary"
+        strSql = "SELECT IdDescription AS JobCode, TaxMethod AS OtherCategory, SUI AS Allocated, SUI AS Hours FROM PR_PreTaxDeduction"
         tbl_PayrollSummaryDetails = QueryDatabaseForTable(g_strConnectionString, strSql)
 
         'Get employment history
-        strSql = "SELECT * FROM tblPREmployeeHistory ORDER BY [LastName], [FirstName], [DateStarted] DESC, [DateEnded] ASC"
+        strSql = "SELECT Id AS EmployeeNumber, StateCode AS StateAbbreviation, SSN AS SupplyPickUpCode, LName AS SUName, FName AS UBINo, SpecialEmpType AS Male, SUI AS HasNoAllocation FROM PR_EmployeeInfo ORDER BY LName, FName, DateHired DESC, DateOfTermination ASC"
         tbl_EmploymentHistoryDetails = QueryDatabaseForTable(g_strConnectionString, strSql)
 
         bol_HasFemaleEmployee = False
@@ -97,11 +103,13 @@ Partial Module Module_OR
         int_SUTransitTaxID = RetrieveStatewideTransitTaxID()
 
         'SQL to retrieve employee history
-        strSql = "SELECT * FROM tblPREmployeeHistory WHERE ([DateEnded] IS NULL OR [DateEnded] >= '" & datQuarterFirstDay.ToShortDateString & "') AND ([DateStarted] <= '" & datQuarterLastDay.ToShortDateString & "') ORDER BY [LastName], [FirstName], [DateStarted] DESC, [DateEnded] ASC"
+        strSql = "SELECT Id AS EmployeeNumber FROM PR_EmployeeInfo WHERE (DateOfTermination IS NULL OR DateOfTermination >= @First) AND (DateHired <= @Last) ORDER BY LName, FName, DateHired DESC, DateOfTermination ASC"
 
         ole_dbAccessConnection = New SqlCeConnection(g_strConnectionString)
         Try
             ole_dbAccessCommand = New SqlCeCommand(strSql, ole_dbAccessConnection)
+            ole_dbAccessCommand.Parameters.AddWithValue("@First", datQuarterFirstDay)
+            ole_dbAccessCommand.Parameters.AddWithValue("@Last", datQuarterLastDay)
             Try
                 ole_dbAccessConnection.Open()
 

@@ -175,7 +175,7 @@ Module Module_RI
    End Sub
 
     ''' <summary>The rows of a query of the quarter, its first and last day passed as @First and @Last.</summary>
-    Private Function QueryQuarterForTable(ByVal tableName As String, ByVal queryCommand As String, ByVal datFirstDay As Date, ByVal datLastDay As Date) As DataTable
+    Friend Function QueryQuarterForTable(ByVal tableName As String, ByVal queryCommand As String, ByVal datFirstDay As Date, ByVal datLastDay As Date) As DataTable
         Dim returnTable As New DataTable(tableName)
         Using connection As New SqlServerCe.SqlCeConnection(g_strConnectionString),
               command As New SqlServerCe.SqlCeCommand(queryCommand, connection)

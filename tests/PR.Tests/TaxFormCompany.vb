@@ -118,6 +118,9 @@ Public Class TaxFormCompany
         Return collection.Cast(Of ToolStripItem).SelectMany(Function(i) {i}.Concat(If(TypeOf i Is ToolStripDropDownItem, Items(DirectCast(i, ToolStripDropDownItem).DropDownItems), Enumerable.Empty(Of ToolStripItem))))
     End Function
 
+    ''' <summary>How many message boxes Answering has closed.</summary>
+    Public Shared ClosedMessages As Integer
+
     ''' <summary>
     ''' Runs a job while a timer answers each modal window it opens (message boxes are closed); the
     ''' answer gets each other window once.
@@ -130,6 +133,7 @@ Public Class TaxFormCompany
                                    Dim open = Application.OpenForms.Cast(Of Form).Where(Function(w) w.Modal).ToList
                                    For Each f In open
                                        If f.GetType.Name.Contains("MessageBox") Then
+                                           If seen.Add(f) Then ClosedMessages += 1
                                            f.Close()
                                        ElseIf f Is open.Last AndAlso seen.Add(f) Then
                                            ' Only the newest window is answered: one with a message box over it is still loading.

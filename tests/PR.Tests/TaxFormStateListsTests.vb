@@ -38,4 +38,32 @@ Public Class TaxFormStateListsTests
         ' Part C's line of the employee.
         Assert.Matches("123-45-6789\s+RIVERA\s+ALEX[\s\S]*1,000.00", text)
     End Sub
+
+    ''' <summary>
+    ''' Illinois' UI-3/40 and Oregon's employee detail each list the state's employee with the
+    ''' quarter's wages, and show no message.
+    ''' </summary>
+    <Fact>
+    Public Sub IllinoisUI340AndOregon132_ListTheStatesEmployeeWithTheQuartersWages()
+        co.AddCheck(co.AddEmployee("1", "Rivera", "IL"), New Date(2026, 5, 15), 1000D, "IL")
+        co.AddCheck(co.AddEmployee("2", "Chen", "OR"), New Date(2026, 5, 15), 2000D, "OR")
+        co.ChoosePeriod(co.StateTab, 2026, 2)
+        Dim messages = TaxFormCompany.ClosedMessages
+
+        Dim listed As New List(Of String)
+        For Each form In {("Illinois", 0), ("Oregon", 2)}
+            Dim group = co.ChooseState(form.Item1)
+            TaxFormCompany.Answering(Sub(f)
+                                         Dim grid = DirectCast(f.Controls.Find("C1FlexGrid1", True).Single, C1.Win.C1FlexGrid.C1FlexGrid)
+                                         listed.Add(f.GetType.Name & ": " & String.Join(" / ", Enumerable.Range(0, grid.Rows.Count).Select(Function(r) String.Join(" ", Enumerable.Range(1, grid.Cols.Count - 1).Select(Function(c) grid(r, c))).Trim)))
+                                         f.BeginInvoke(Sub() f.Close())
+                                     End Sub, Sub() co.Press(co.StateTab, group.Items(form.Item2)))
+        Next
+
+        ' Illinois: social security number, name, wages; Oregon: social security number, initial,
+        ' name, hours, state tax withheld, the wages and transit tax in the columns of the form.
+        Assert.Equal({"IL_UI_340: 123-45-6789 Alex Rivera 1,000.00",
+                      "OR_132_23: 123-45-6789 A Chen 0 0 2,000.00 0.00 2,000.00 0.00"}, listed)
+        Assert.Equal(messages, TaxFormCompany.ClosedMessages)
+    End Sub
 End Class
