@@ -189,10 +189,12 @@ Friend Class PR_EFTPS
                 dtTemp = Me.C1DateEdit2.Text
                 dtTemp = dtTemp.AddHours(23)
                 dtTemp = dtTemp.AddMinutes(59)
-                GetSubjectWagesInformation(Me.c1DateEdit1.Text, dtTemp, calWagestemp, PR_EmployeeType._941)
+                ' The checks' wage lines (1 social security wages and 3 tips, each employee's up to the
+                ' wage base), as the 941 reads them.
+                GetSubjectWagesOfChecks(Me.c1DateEdit1.Text, dtTemp, calWagestemp, PR_EmployeeType._941)
                 ' Social Security Taxes
-                dblTempValue = FormatNumber(CDbl(FormatNumber(calWagestemp(2), 2)) * g_dblRateEmployerSS, 2)
-                dblTempValue = FormatNumber(dblTempValue + CDbl(FormatNumber(CDbl(FormatNumber(calWagestemp(2), 2)) * g_dblRateEmployeeSS, 2)), 2)
+                dblTempValue = FormatNumber(CDbl(FormatNumber(calWagestemp(1) + calWagestemp(3), 2)) * g_dblRateEmployerSS, 2)
+                dblTempValue = FormatNumber(dblTempValue + CDbl(FormatNumber(CDbl(FormatNumber(calWagestemp(1) + calWagestemp(3), 2)) * g_dblRateEmployeeSS, 2)), 2)
                 _Total941Wages = _Total941Wages + dblTempValue
                 Me.C1FlexGrid1.Item(10, 1) = dblTempValue.ToString("N").Replace(",", "") & ".00"
                 ' Medicare Taxes
@@ -221,9 +223,9 @@ Friend Class PR_EFTPS
                 dtTemp = Me.C1DateEdit2.Text
                 dtTemp = dtTemp.AddHours(23)
                 dtTemp = dtTemp.AddMinutes(59)
-                GetSubjectWagesInformation(Me.c1DateEdit1.Text, dtTemp, calWagestemp, PR_EmployeeType._943)
+                GetSubjectWagesOfChecks(Me.c1DateEdit1.Text, dtTemp, calWagestemp, PR_EmployeeType._943)
                 ' Social Security Taxes
-                dblTempValue = FormatNumber(CDbl(FormatNumber(calWagestemp(2), 2)) * g_dblRateSS, 2)
+                dblTempValue = FormatNumber(CDbl(FormatNumber(calWagestemp(1) + calWagestemp(3), 2)) * g_dblRateSS, 2)
                 _Total941Wages = _Total941Wages + dblTempValue
                 Me.C1FlexGrid1.Item(10, 1) = dblTempValue.ToString("N").Replace(",", "") & ".00"
                 ' Medicare Taxes
