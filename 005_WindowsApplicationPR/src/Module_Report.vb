@@ -323,9 +323,22 @@ Partial Module Module_Report
 
     ''' <summary>
     ''' Adds the report's rows to the viewer's document as a table under its title: the caption
-    ''' row, then the rows, the last one the totals.
+    ''' row, then the rows, the last one the totals. Given a screen's grid (fg), the captions and rows
+    ''' go into the grid instead, from its column 1: the captions into its fixed row, each row added.
     ''' </summary>
-    Private Sub AddReportTable(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal arrCaptions As String(), ByVal rows As List(Of String()))
+    Private Sub AddReportTable(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal arrCaptions As String(), ByVal rows As List(Of String()), Optional ByVal fg As C1FlexGrid = Nothing)
+        If fg IsNot Nothing Then
+            For c As Integer = 0 To arrCaptions.Length - 1
+                fg(0, c + 1) = arrCaptions(c)
+            Next
+            For Each row In rows
+                fg.Rows.Add()
+                For c As Integer = 0 To row.Length - 1
+                    fg(fg.Rows.Count - 1, c + 1) = row(c)
+                Next
+            Next
+            Return
+        End If
         Dim rt As C1.C1Preview.RenderTable = NewReportTable(arrCaptions)
         For r As Integer = 0 To rows.Count - 1
             For c As Integer = 0 To rows(r).Length - 1
@@ -547,9 +560,10 @@ Partial Module Module_Report
     ''' <summary>
     ''' Check register (index 73). Parameters: "from|to" (PR_CheckRegisterInformaton). The wage
     ''' checks (type 2, paid to their employee) and tax deposit checks (type 3, to their payee) of
-    ''' the dates in date and number order, a void check marked and left out of the total.
+    ''' the dates in date and number order, a void check marked and left out of the total. Given the
+    ''' screen's grid (fg), the rows go into it instead.
     ''' </summary>
-    Friend Sub PrintCheckRegisterReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+    Friend Sub PrintCheckRegisterReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String, Optional ByVal fg As C1FlexGrid = Nothing)
         Dim p() As String = (strParameters & "|").Split("|"c)
         Dim datFrom As Date = CDate(p(0)), datTo As Date = CDate(p(1))
         Dim db As New MyDatabaseContext(g_strConnectionString)
@@ -567,7 +581,7 @@ Partial Module Module_Report
                 If Not blnVoid Then decTotal += c.CheckTotalAmount.GetValueOrDefault
             Next
             rows.Add({"Total", rows.Count & " Checks", "", "", ReportAmount(decTotal)})
-            AddReportTable(doc, {"Check Date", "Check Number", "Employee ID", "Pay To", "Amount"}, rows)
+            AddReportTable(doc, {"Check Date", "Check Number", "Employee ID", "Pay To", "Amount"}, rows, fg)
         Catch ex As Exception
             MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
@@ -577,9 +591,9 @@ Partial Module Module_Report
     ''' Overtime compensation report (index 106). Parameters: "from - to; Location = state"
     ''' (PR_OvertimeCompensation). Each employee paid in the dates and state (the pay lines' work
     ''' state): the regular, overtime and double time hours and wages of the wage checks not void,
-    ''' then the total.
+    ''' then the total. Given the screen's grid (fg), the rows go into it instead.
     ''' </summary>
-    Friend Sub PrintOvertimeCompensationReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String)
+    Friend Sub PrintOvertimeCompensationReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String, Optional ByVal fg As C1FlexGrid = Nothing)
         Dim p() As String = Split(strParameters & "; Location = ", "; Location = ")
         Dim arrDates() As String = Split(p(0), " - ")
         Dim db As New MyDatabaseContext(g_strConnectionString)
@@ -600,7 +614,7 @@ Partial Module Module_Report
             Next
             rows.Add({"Total", rows.Count & " Employees", ConvertMinutesToRateHours(decTotals(0)), ReportAmount(decTotals(1)), ConvertMinutesToRateHours(decTotals(2)),
                       ReportAmount(decTotals(3)), ConvertMinutesToRateHours(decTotals(4)), ReportAmount(decTotals(5))})
-            AddReportTable(doc, {"Employee ID", "Employee Name", "Regular Hours", "Regular Wages", "Overtime Hours", "Overtime Wages", "Double Time Hours", "Double Time Wages"}, rows)
+            AddReportTable(doc, {"Employee ID", "Employee Name", "Regular Hours", "Regular Wages", "Overtime Hours", "Overtime Wages", "Double Time Hours", "Double Time Wages"}, rows, fg)
         Catch ex As Exception
             MsgBox("Unable to create the document.  " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try

@@ -20,7 +20,9 @@ Partial Friend Class PR_ReportC1PrintDocument
             RetrievePreparerInformation(hshPreparerInfo)
             SetupDocument(g_strMyCompanyName, g_strMyCompanyID, If(hshPreparerInfo.ContainsKey(13), hshPreparerInfo.Item(13) & "", ""))
             SetupReportTitle(C1PrintDocument1, Me.Text, g_strReportParameters & "", g_chrFS)
-            If fgTemp1 IsNot Nothing Then AddGridTable(C1PrintDocument1, fgTemp1)
+            ' The check register (73) and overtime compensation (106) screens' grids hold their builders'
+            ' rows, which the builders draw below.
+            If fgTemp1 IsNot Nothing AndAlso g_ReportIndex <> 73 AndAlso g_ReportIndex <> 106 Then AddGridTable(C1PrintDocument1, fgTemp1)
             If fgTemp2 IsNot Nothing Then AddGridTable(C1PrintDocument1, fgTemp2)
             ' Reports the caller hands on by index and parameters alone are drawn by their builder
             ' to a PDF of their own: 10 new employees (from|to|state|date of birth), 9 workers'
