@@ -23,6 +23,7 @@ Public Class TaxFormStateListsTests
     Public Sub NewYorkNYS45Of2026_Opens_AndPrintsTheContributionsAndTheEmployeesWages()
         co.AddStateRates("NY", 2026, (1S, 4.1F), (2S, 13000.0F))
         co.AddCheck(co.AddEmployee("1", "Rivera", "NY"), New Date(2026, 5, 15), 1000D, "NY")
+        co.AddCheck(co.AddEmployee("2", "Stone", "NY"), New Date(2026, 5, 15), 500D, "NY")
         co.ChoosePeriod(co.StateTab, 2026, 2)
         Dim group = co.ChooseState("New York")
 
@@ -34,9 +35,10 @@ Public Class TaxFormStateListsTests
                                                                 End Sub)
                                               End Sub, Sub() co.Press(co.StateTab, group.Items(0)))
 
-        Assert.Contains("41.00", text)
-        ' Part C's line of the employee.
-        Assert.Matches("123-45-6789\s+RIVERA\s+ALEX[\s\S]*1,000.00", text)
+        Assert.Contains("61.50", text)
+        ' Part C's line of each employee.
+        Assert.Matches("RIVERA\s+ALEX[\s\S]*1,000.00", text)
+        Assert.Matches("STONE\s+ALEX[\s\S]*500.00", text)
     End Sub
 
     ''' <summary>
