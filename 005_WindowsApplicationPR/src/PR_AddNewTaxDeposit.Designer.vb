@@ -255,7 +255,7 @@ Partial Class PR_AddNewTaxDeposit
         '
         Me.Label10.AutoSize = True
         Me.Label10.BackColor = System.Drawing.Color.Transparent
-        Me.Label10.Location = New System.Drawing.Point(196, 441)
+        Me.Label10.Location = New System.Drawing.Point(196, 412)
         Me.Label10.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(90, 15)
@@ -278,7 +278,7 @@ Partial Class PR_AddNewTaxDeposit
         '
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.Color.Transparent
-        Me.Label9.Location = New System.Drawing.Point(196, 412)
+        Me.Label9.Location = New System.Drawing.Point(196, 441)
         Me.Label9.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(131, 15)

@@ -712,7 +712,7 @@ Friend Class PR_AddNewTaxDeposit
             TextBox8.Enabled = True
             TextBox9.Enabled = True
             ' Keep these labels in step with ComboBox5_SelectedIndexChanged.
-            If ComboBox5.Text = "Virginia" Then
+            If IsSameState(ComboBox5.Text, "Virginia") Then
                 Label9.Text = "License&Reg Tax - Withheld:"
                 Label11.Text = "Bank Franchise Fee - Withheld:"
             Else
@@ -870,7 +870,7 @@ Friend Class PR_AddNewTaxDeposit
         'Purpose: THIS OPTIMIZATION CHANGE WAS NEEDED BECUASE THAT REGISTER USES DIFFERENT SOURCE FIELDS FOR INCOME TAX WITHHELD
         'AND REGISTER USES CORPORATE INCOME TAX WITHHELD BECUASE THESE FIELDS ARE DIFFERENT AND CANNOT BE SHARED BETWEEN THESE SCREENS !
         '*********************************************************************************************************************
-        If ComboBox5.Text = "Virginia" Then
+        If IsSameState(ComboBox5.Text, "Virginia") Then
             Label9.Text = "License&Reg Tax - Withheld:"
             Label11.Text = "Bank Franchise Fee - Withheld:"
         Else
