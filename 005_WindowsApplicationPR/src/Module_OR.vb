@@ -214,7 +214,7 @@ PROCESS_NEXT_RECORD:
                     .CodeID = 3
                     .CreateDate = Date.Today
                     .Description = "State of Oregon Workfore Family Leave"
-                    .AlternateName = "Workforce Family Leave"
+                    .AlternateName = "State Family Leave Insurance Affliction"
                 End With
 
                 MyContext.PR_Descriptions.InsertOnSubmit(objPPR_Descriptions)
