@@ -46,7 +46,7 @@ Friend Class PR_EmployerAnnualSUIReport
         Me.VisualStyle = g_ProgramVisualStyle
 
         ' Setting SelectedIndex fires ComboBox1_SelectedIndexChanged, which only queries when a
-        ' state is already selected above index 0.
+        ' state is already selected.
         GetYearList(ComboBox1)
         ComboBox1.SelectedIndex = 0
 
@@ -208,8 +208,7 @@ Friend Class PR_EmployerAnnualSUIReport
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' With the first state in the list selected, a year change does not refresh the grid.
-        If ComboBox2.SelectedIndex > 0 Then
+        If ComboBox2.SelectedIndex >= 0 Then
             RetrieveInfomation()
 
         End If

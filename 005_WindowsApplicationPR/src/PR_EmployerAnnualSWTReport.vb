@@ -182,8 +182,8 @@ Partial Class PR_EmployerAnnualSWTReport
         RetrieveInfomation()
     End Sub
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' A year change redraws the grid only when a state past the first entry is selected.
-        If Me.ComboBox2.SelectedIndex > 0 Then
+        ' A year change redraws the grid only when a state is selected.
+        If Me.ComboBox2.SelectedIndex >= 0 Then
             RetrieveInfomation()
         End If
     End Sub
