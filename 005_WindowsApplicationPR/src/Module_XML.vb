@@ -52,8 +52,8 @@ Module Module_XML
     End Sub
 
     ''' <summary>
-    ''' Only updates entries that already exist. A missing file or an unknown name saves nothing, so
-    ''' new names go through AddNewElemwnToAdjust.
+    ''' A missing file saves nothing. A name the file does not hold yet is added through
+    ''' AddNewElemwnToAdjust.
     ''' </summary>
     Friend Sub SaveAdjustFormInformation(ByVal strForm As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal For1099Forms As Boolean = True)
         Dim XmlDoc As XDocument
@@ -63,9 +63,10 @@ Module Module_XML
         strFile = Application.StartupPath & "\AdjustForms.xml"
 
         If File.Exists(strFile) Then
+            If Not CheckIsElemwntExist(strForm) Then AddNewElemwnToAdjust(strForm, x, y)
             XmlDoc = XDocument.Load(strFile)
 
-            XElements = From Elements In XmlDoc.Descendants("AdjustForm") Where Elements.Elements("FormName").Value = strForm _
+            XElements = From Elements In XmlDoc.Descendants("Form") Where Elements.Elements("FormName").Value = strForm _
                         Select Elements
 
             For Each Element As XElement In XElements
