@@ -52,22 +52,21 @@ Class PR_QuickEntry
             ' shifts them all. The empty string fields make those columns hold text, so values
             ' like "7:30" can be stored.
             Dim detailInfo = (From fm In db.PR_EmployeeInfo Order By fm.LName, fm.FName
-                              Select fm.Id, fm.EmpID, EmployeeName = fm.LName & ", " & fm.FName, Hourly = True,
-                              Rate = "", Hrs = "", OT = "", DT = "", Vac = "", Sick = "", Holiday = "").ToList
+                              Select New With {fm.Id, fm.EmpID, .EmployeeName = fm.LName & ", " & fm.FName, .Hourly = True,
+                              .Rate = "", .Hrs = "", .OT = "", .DT = "", .Vac = "", .Sick = "", .Holiday = ""}).ToList
 
             Me.C1FlexGrid1.DataSource = detailInfo
             Me.C1FlexGrid1.Cols(1).Caption = "Id"
             Me.C1FlexGrid1.Cols(1).Visible = False
-            Me.C1FlexGrid1.Cols(2).Caption = "Employee"
-            Me.C1FlexGrid1.Cols(3).Caption = "Hourly"
-            Me.C1FlexGrid1.Cols(4).Caption = "Rate"
-            Me.C1FlexGrid1.Cols(5).Caption = "Hours"
-            Me.C1FlexGrid1.Cols(6).Caption = "OT"
-            Me.C1FlexGrid1.Cols(7).Caption = "DT"
-            Me.C1FlexGrid1.Cols(8).Caption = "Vac"
-            Me.C1FlexGrid1.Cols(9).Caption = "Sick"
-            Me.C1FlexGrid1.Cols(10).Caption = "Holiday"
-            Me.C1FlexGrid1.Cols(11).Caption = "Job"
+            Me.C1FlexGrid1.Cols(3).Caption = "Employee"
+            Me.C1FlexGrid1.Cols(4).Caption = "Hourly"
+            Me.C1FlexGrid1.Cols(5).Caption = "Rate"
+            Me.C1FlexGrid1.Cols(6).Caption = "Hours"
+            Me.C1FlexGrid1.Cols(7).Caption = "OT"
+            Me.C1FlexGrid1.Cols(8).Caption = "DT"
+            Me.C1FlexGrid1.Cols(9).Caption = "Vac"
+            Me.C1FlexGrid1.Cols(10).Caption = "Sick"
+            Me.C1FlexGrid1.Cols(11).Caption = "Holiday"
             Me.C1FlexGrid1.AutoSizeCols()
             Me.C1FlexGrid1.DrawMode = DrawModeEnum.OwnerDraw
         Catch ex As Exception
@@ -154,7 +153,7 @@ Class PR_QuickEntry
 
     Private Function GettingValidHoursFormat(ByRef value As String) As Boolean
 
-        Return Regex.IsMatch(value, patternHours)
+        Return Not Regex.IsMatch(value, patternHours)
     End Function
 
     Private Function FormatTwoDigits(i As Integer) As String
