@@ -121,7 +121,7 @@ Public Class JobsReportTests
             p.WaitForExit()
             Assert.Contains("NEW Employees Report", text)
             Assert.Contains("No. Employees Hired: 1", text)
-            Assert.Matches("Ann\s+Lee\s+123-456789\s+01/05/2026", text)
+            Assert.Matches("Ann\s+Lee\s+123-456789\s+" & New Date(2026, 1, 5).ToShortDateString, text)
         Finally
             Environment.CurrentDirectory = before
         End Try

@@ -58,8 +58,8 @@ Public Class JobsTimeReportTests
         AddTimeCard(co.AddEmployee("101", "Lee", "PA", 25D, 40))
 
         Dim report = TimeCardReport(True)
-        Assert.Contains("101 | Lee, Ann | 12/07/2026 | Mon | 08:00 | 12:00 | 12:30 | 17:00 | 0:30 | 8:30 | 0:0 | 0:0", report)
-        Assert.Contains("101 | Lee, Ann | 12/08/2026 | Tue | 08:00 | 17:00 |  |  | 0:0 | 8:0 | 1:0 | 0:0", report)
+        Assert.Contains("101 | Lee, Ann | " & New Date(2026, 12, 7).ToShortDateString & " | Mon | 08:00 | 12:00 | 12:30 | 17:00 | 0:30 | 8:30 | 0:0 | 0:0", report)
+        Assert.Contains("101 | Lee, Ann | " & New Date(2026, 12, 8).ToShortDateString & " | Tue | 08:00 | 17:00 |  |  | 0:0 | 8:0 | 1:0 | 0:0", report)
         Assert.Contains("Total |  |  |  |  |  |  |  |  | 16:30 | 1:0 | 0:0", report)
     End Sub
 
