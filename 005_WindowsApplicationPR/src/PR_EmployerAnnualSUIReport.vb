@@ -73,8 +73,8 @@ Friend Class PR_EmployerAnnualSUIReport
         Dim curMEEIncome As Decimal = 0
         Dim curMERIncome As Decimal = 0
 
-        m_dblSUIRate = GetStateSetupInfo(g_Year, strState, FixedODTSetupListEnum.SUIRate)
-        m_dblSUIMaxWages = GetStateSetupInfo(g_Year, strState, FixedODTSetupListEnum.SUIMaxWages)
+        m_dblSUIRate = GetStateSetupInfo(strYear, strState, FixedODTSetupListEnum.SUIRate)
+        m_dblSUIMaxWages = GetStateSetupInfo(strYear, strState, FixedODTSetupListEnum.SUIMaxWages)
 
         Dim objList As Object = Nothing
         Dim objTotalWagesList As Object = Nothing
