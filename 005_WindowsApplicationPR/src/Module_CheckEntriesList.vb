@@ -61,7 +61,7 @@ Module Module_CheckEntriesList
         fg.Clear(C1FlexGrid.ClearFlags.UserData)
         fg.Rows.Count = 1
 
-        ' The checks of the dates, as the check register report (73) draws them.
-        PrintCheckRegisterReport(Nothing, datFirstDay.ToShortDateString & "|" & datLastDay.ToShortDateString, fg)
+        ' The checks of the dates from the chosen account, as the check register report (73) draws them.
+        PrintCheckRegisterReport(Nothing, datFirstDay.ToShortDateString & "|" & datLastDay.ToShortDateString, fg, lnCheckingAccount)
     End Sub
 End Module

@@ -561,15 +561,15 @@ Partial Module Module_Report
     ''' Check register (index 73). Parameters: "from|to" (PR_CheckRegisterInformaton). The wage
     ''' checks (type 2, paid to their employee) and tax deposit checks (type 3, to their payee) of
     ''' the dates in date and number order, a void check marked and left out of the total. Given the
-    ''' screen's grid (fg), the rows go into it instead.
+    ''' screen's grid (fg), the rows go into it instead; given a checking account, its checks only.
     ''' </summary>
-    Friend Sub PrintCheckRegisterReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String, Optional ByVal fg As C1FlexGrid = Nothing)
+    Friend Sub PrintCheckRegisterReport(ByVal doc As C1.C1Preview.C1PrintDocument, ByVal strParameters As String, Optional ByVal fg As C1FlexGrid = Nothing, Optional ByVal lnCheckingAccount As Long = 0)
         Dim p() As String = (strParameters & "|").Split("|"c)
         Dim datFrom As Date = CDate(p(0)), datTo As Date = CDate(p(1))
         Dim db As New MyDatabaseContext(g_strConnectionString)
         Try
             Dim checks = (From c In db.Main_CheckRegister
-                          Where c.CheckDate >= datFrom And c.CheckDate <= datTo And (c.CheckType = CheckTypeEnum.Wages Or c.CheckType = CheckTypeEnum.TaxDeposit)
+                          Where c.CheckDate >= datFrom And c.CheckDate <= datTo And (c.CheckType = CheckTypeEnum.Wages Or c.CheckType = CheckTypeEnum.TaxDeposit) And (lnCheckingAccount = 0 Or c.IdCheckingAccount = lnCheckingAccount)
                           Order By c.CheckDate, c.CheckNumber).ToList
             Dim rows As New List(Of String())
             Dim decTotal As Decimal = 0
