@@ -64,7 +64,7 @@ Public Class JobsEftpsAndGridsTests
     Private Sub AddCheck(ByVal id As Long, ByVal number As String, ByVal overtimeMinutes As Integer, Optional ByVal paid As Date = #12/11/2026#)
         Using db = co.Context()
             Dim check As New Main_CheckRegister With {.CheckType = 2, .CheckDate = paid, .CheckNumber = number, .IdEmployee = id, .CheckVoid = False,
-                                                      .CheckTotalAmount = 900D, .PrEntryMethod = 1, .CreateDate = Now}
+                                                      .CheckTotalAmount = 900D, .IdCheckingAccount = 1, .PrEntryMethod = 1, .CreateDate = Now}
             check.PR_PayInformation.Add(New PR_PayInformation With {.IdDescription = 1, .PayType = True, .RegHours = 40 * 60, .RegAmount = 1000D, .OTHours = overtimeMinutes,
                                                                     .OTAmount = overtimeMinutes / 60 * 37.5D, .DTHours = 0, .DTAmount = 0, .TotalAmount = 1000D + overtimeMinutes / 60 * 37.5D,
                                                                     .StateCode = "PA", .SUICode = "PA"})
