@@ -215,9 +215,9 @@ namespace WindowsApplication_GL.Presentation_Layer
         [MethodImpl(MethodImplOptions.NoInlining)]
         private void setTotalAmount(C1FlexGrid grd)
         {
-            // Only a grid named "grdDebit" updates the shown total; any other grid leaves
+            // Only the credit grid updates the shown total; any other grid leaves
             // txtDebitTotalAmount unchanged.
-            if (grd.Name.Equals("grdDebit"))
+            if (grd.Name.Equals(grdCredit.Name))
                 txtDebitTotalAmount.Text = addTotalAmount(grd).ToString("#,##0.00");
         }
 

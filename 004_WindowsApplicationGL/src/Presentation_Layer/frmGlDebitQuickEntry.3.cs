@@ -136,7 +136,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Only the debit grid owns a total box; any other grid passed here leaves the total
             // untouched.
-            if (grd.Name.Equals("C1DebitQuickEntry"))
+            if (grd.Name.Equals("grdDebit"))
                 txtDebitTotalAmount.Text = addTotalAmount(grd).ToString("c");
         }
         private decimal addTotalAmount(C1.Win.C1FlexGrid.C1FlexGrid grd)
@@ -154,8 +154,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         string str = grd[row, "Amount"].ToString();
                         // A parenthesised amount is read as negative: "($40.00)" yields "-$40.00"
-                        // for Convert.ToDecimal. Convert.ToDecimal uses the current culture, so it
-                        // must accept the same currency format that ToString("c") wrote.
+                        // for Decimal.Parse, which reads the current culture's currency text that
+                        // ToString("c") wrote.
                         disp = "-" + str.Split(new char[] { '(', ')' })[1];
 
                     }
@@ -163,7 +163,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         disp = grd[row, "Amount"].ToString();
 
                     if (disp != string.Empty)
-                        total += Convert.ToDecimal(disp);
+                        total += Decimal.Parse(disp, System.Globalization.NumberStyles.Currency);
                 }
             }
             return total;
