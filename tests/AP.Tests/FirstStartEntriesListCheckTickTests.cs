@@ -55,6 +55,43 @@ namespace AP.Tests
             }
         }
 
+        [Theory]
+        [InlineData("rbTemplateCOA")]
+        [InlineData("rbYourOwnCOA")]
+        [InlineData("rbImportCOA")]
+        public void FirstStart_ChartOfTheOption_NoToTheGLSetupQuestion_OpensTheMainWindow(string option)
+        {
+            using (var other = option == "rbImportCOA" ? Company.WithChart() : null)
+            using (var co = new Company())
+            {
+                if (other != null)
+                {
+                    using (var db = other.Context()) { db.Main_BusinessInfo.InsertOnSubmit(new Main_BusinessInfo { BusinessID = "02", BusinessName = "Other Co" }); db.SubmitChanges(); }
+                    System.IO.Directory.CreateDirectory(System.IO.Path.Combine(co.Folder, "02"));
+                    System.IO.File.Copy(other.DatabaseFile, System.IO.Path.Combine(co.Folder, "02", "MyDatabase.sdf"));
+                }
+                var seen = new System.Collections.Generic.HashSet<Type>();
+                co.Start(f =>
+                {
+                    string m = Company.Message(f);
+                    if (m == null && !seen.Add(f.GetType())) f.Close(); // a window left open: the chart's save failed
+                    else if (f is frmSetupCOAOptions) { Company.Field<RadioButton>(f, option).Checked = true; Company.Press(f, "btnOk"); }
+                    else if (f is frmCreateCOAFromTemplates) { JobTests.Commit(f, "cmbCOATemplates", "cmbCOATemplates_SelectionChangeCommitted", 0); Company.Press(f, "btnSave"); }
+                    else if (f is frmCreateYourOwnCOA) { Company.Press(f, "btnSetDefault"); Company.Press(f, "btnSave"); }
+                    else if (f is frmImportAccounts) { JobTests.Commit(f, "cmbBusinessId", "cmbBusinessId_SelectionChangeCommitted", 0); Company.Press(f, "btnSave"); }
+                    else if (m != null && !m.StartsWith("No Chart of Accounts found")) Company.Press(f, m.EndsWith("?") ? "No" : "OK");
+                    else Company.DefaultChart(f);
+                });
+
+                Assert.True(co.Main.Visible);
+                using (var db = co.Context())
+                {
+                    Assert.Equal("12", db.GL_Setup.Single().BusinessYearEnd);
+                    Assert.Equal(new DateTime(DateTime.Today.Year, 12, 31), db.GL_YearEndClose.Single().Date);
+                }
+            }
+        }
+
         [Fact]
         public void APEntries_PaidAndAllOptions_ListThePaidInvoiceAndBoth()
         {

@@ -52,7 +52,7 @@ namespace AP.Tests
             return co;
         }
 
-        static void Commit(Form f, string combo, string handler, int index)
+        internal static void Commit(Form f, string combo, string handler, int index)
         {
             var cmb = Company.Field<C1.Win.C1List.C1Combo>(f, combo);
             cmb.SelectedIndex = index;

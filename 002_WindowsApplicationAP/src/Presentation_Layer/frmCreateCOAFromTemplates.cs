@@ -474,13 +474,13 @@ namespace WindowsApplication_AP.Presentation_Layer
                 else
                 {
                     // Get current GL Setup
-                    glSetup = apc.populateGLSetup();
+                    glSetup = apc.populateGLSetup() ?? new GLSetup();
 
                     // Business year end is December
                     glSetup.businessYearEnd = "12";
 
                     // Update GL setup
-                    apc.UpdateGLSetup(glSetup);
+                    if (glSetup.id == 0) apc.SaveGLSetup(glSetup); else apc.UpdateGLSetup(glSetup);
 
                     // Save year end close
                     saveYearEndClose();

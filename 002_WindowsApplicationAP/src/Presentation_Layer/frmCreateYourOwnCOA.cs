@@ -88,11 +88,11 @@ namespace WindowsApplication_AP.Presentation_Layer
                 }
                 else
                 {
-                    glSetup = apc.populateGLSetup();
+                    glSetup = apc.populateGLSetup() ?? new GLSetup();
                     // Choosing "No" fixes the business year end to month 12. saveYearEndClose then
                     // parses this same string, so the two values must stay in step.
                     glSetup.businessYearEnd = "12";
-                    apc.UpdateGLSetup(glSetup);
+                    if (glSetup.id == 0) apc.SaveGLSetup(glSetup); else apc.UpdateGLSetup(glSetup);
                     //crear diciembre 31, consultor creando su primea empresa
                     saveYearEndClose();
                 }

@@ -349,9 +349,9 @@ namespace WindowsApplication_AP.Presentation_Layer
                     // On No, the year end is set to month "12" and then saveYearEndClose reads
                     // that setting back. So the closing date stored here is always December 31 of
                     // the current year.
-                    glSetup = apc.PopulateGLSetup();
+                    glSetup = apc.PopulateGLSetup() ?? new GLSetup();
                     glSetup.businessYearEnd = "12";
-                    apc.UpdateGLSetup(glSetup);
+                    if (glSetup.id == 0) apc.SaveGLSetup(glSetup); else apc.UpdateGLSetup(glSetup);
                     saveYearEndClose();
                 }
                 this.DialogResult = DialogResult.OK;
