@@ -60,7 +60,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             // name are shown.
             cmbDepts.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             cmbDepts.ValueMember = "id";
-            cmbDepts.DisplayMember = "departmentName";
+            cmbDepts.DisplayMember = "departmentID";
             cmbDepts.ColumnHeaders = false;
             cmbDepts.ExtendRightColumn = true;
 
