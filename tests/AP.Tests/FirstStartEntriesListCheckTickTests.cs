@@ -9,7 +9,7 @@ using WindowsApplication_AP.Presentation_Layer;
 namespace AP.Tests
 {
     /// <summary>
-    /// A new user's first start without the G/L setup, the AP entries list's Paid and All options
+    /// A new user's first start without the G/L setup, the AP entries list's Paid and All options, its list options' department
     /// and the check writing window's Pay ticks, clicked with the mouse where the screen shows them.
     /// </summary>
     [Collection("AP")]
@@ -55,6 +55,43 @@ namespace AP.Tests
             }
         }
 
+        [Theory]
+        [InlineData("rbTemplateCOA")]
+        [InlineData("rbYourOwnCOA")]
+        [InlineData("rbImportCOA")]
+        public void FirstStart_ChartOfTheOption_NoToTheGLSetupQuestion_OpensTheMainWindow(string option)
+        {
+            using (var other = option == "rbImportCOA" ? Company.WithChart() : null)
+            using (var co = new Company())
+            {
+                if (other != null)
+                {
+                    using (var db = other.Context()) { db.Main_BusinessInfo.InsertOnSubmit(new Main_BusinessInfo { BusinessID = "02", BusinessName = "Other Co" }); db.SubmitChanges(); }
+                    System.IO.Directory.CreateDirectory(System.IO.Path.Combine(co.Folder, "02"));
+                    System.IO.File.Copy(other.DatabaseFile, System.IO.Path.Combine(co.Folder, "02", "MyDatabase.sdf"));
+                }
+                var seen = new System.Collections.Generic.HashSet<Type>();
+                co.Start(f =>
+                {
+                    string m = Company.Message(f);
+                    if (m == null && !seen.Add(f.GetType())) f.Close(); // a window left open: the chart's save failed
+                    else if (f is frmSetupCOAOptions) { Company.Field<RadioButton>(f, option).Checked = true; Company.Press(f, "btnOk"); }
+                    else if (f is frmCreateCOAFromTemplates) { JobTests.Commit(f, "cmbCOATemplates", "cmbCOATemplates_SelectionChangeCommitted", 0); Company.Press(f, "btnSave"); }
+                    else if (f is frmCreateYourOwnCOA) { Company.Press(f, "btnSetDefault"); Company.Press(f, "btnSave"); }
+                    else if (f is frmImportAccounts) { JobTests.Commit(f, "cmbBusinessId", "cmbBusinessId_SelectionChangeCommitted", 0); Company.Press(f, "btnSave"); }
+                    else if (m != null && !m.StartsWith("No Chart of Accounts found")) Company.Press(f, m.EndsWith("?") ? "No" : "OK");
+                    else Company.DefaultChart(f);
+                });
+
+                Assert.True(co.Main.Visible);
+                using (var db = co.Context())
+                {
+                    Assert.Equal("12", db.GL_Setup.Single().BusinessYearEnd);
+                    Assert.Equal(new DateTime(DateTime.Today.Year, 12, 31), db.GL_YearEndClose.Single().Date);
+                }
+            }
+        }
+
         [Fact]
         public void APEntries_PaidAndAllOptions_ListThePaidInvoiceAndBoth()
         {
@@ -74,6 +111,36 @@ namespace AP.Tests
                 Assert.Equal("INV-1/1001", listed());
                 Click(all, new Point(7, all.Height / 2));
                 Assert.Equal("INV-1/1001,INV-2", listed());
+            }
+        }
+
+        [Fact]
+        public void APEntriesListOptions_ADepartmentPickedFromTheList_IsTakenByEnter()
+        {
+            using (var co = Company.WithChart())
+            {
+                using (var db = co.Context())
+                {
+                    db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "ADM", DepartmentName = "Administration" });
+                    db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "SHP", DepartmentName = "Shop Floor" });
+                    db.SubmitChanges();
+                }
+                co.Ribbon("btnAPEntries");
+                // The entries window keeps its List Options button hidden; the button's click opens the options window.
+                typeof(frmAPEntries).GetMethod("btnListOptions_Click", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic)
+                    .Invoke(Company.Window<frmAPEntries>(), new object[] { null, EventArgs.Empty });
+                var w = Company.Window<frmAPListOptions>();
+                var tick = Company.Field<CheckBox>(w, "chkBoxDisplaySelectedDepartment");
+                var depts = Company.Field<C1.Win.C1List.C1Combo>(w, "cmbDepts");
+                Click(tick, new Point(7, tick.Height / 2));
+                JobTests.Commit(w, "cmbDepts", "cmbDepts_SelectionChangeCommitted", 1);
+                var messages = new System.Collections.Generic.List<string>();
+                Company.Answering(f => { messages.Add(Company.Message(f)); Company.Press(f, "OK"); },
+                    () => typeof(Control).GetMethod("OnKeyPress", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(depts, new object[] { new KeyPressEventArgs('\r') }));
+
+                Assert.True(depts.Enabled);
+                Assert.Empty(messages);
+                Assert.Equal("SHP", depts.Text);
             }
         }
 
