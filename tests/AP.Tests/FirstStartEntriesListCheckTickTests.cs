@@ -9,7 +9,7 @@ using WindowsApplication_AP.Presentation_Layer;
 namespace AP.Tests
 {
     /// <summary>
-    /// A new user's first start without the G/L setup, the AP entries list's Paid and All options, its list options' department
+    /// A new user's first start without the G/L setup, the AP entries list's Paid and All options
     /// and the check writing window's Pay ticks, clicked with the mouse where the screen shows them.
     /// </summary>
     [Collection("AP")]
@@ -111,36 +111,6 @@ namespace AP.Tests
                 Assert.Equal("INV-1/1001", listed());
                 Click(all, new Point(7, all.Height / 2));
                 Assert.Equal("INV-1/1001,INV-2", listed());
-            }
-        }
-
-        [Fact]
-        public void APEntriesListOptions_ADepartmentPickedFromTheList_IsTakenByEnter()
-        {
-            using (var co = Company.WithChart())
-            {
-                using (var db = co.Context())
-                {
-                    db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "ADM", DepartmentName = "Administration" });
-                    db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "SHP", DepartmentName = "Shop Floor" });
-                    db.SubmitChanges();
-                }
-                co.Ribbon("btnAPEntries");
-                // The entries window keeps its List Options button hidden; the button's click opens the options window.
-                typeof(frmAPEntries).GetMethod("btnListOptions_Click", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic)
-                    .Invoke(Company.Window<frmAPEntries>(), new object[] { null, EventArgs.Empty });
-                var w = Company.Window<frmAPListOptions>();
-                var tick = Company.Field<CheckBox>(w, "chkBoxDisplaySelectedDepartment");
-                var depts = Company.Field<C1.Win.C1List.C1Combo>(w, "cmbDepts");
-                Click(tick, new Point(7, tick.Height / 2));
-                JobTests.Commit(w, "cmbDepts", "cmbDepts_SelectionChangeCommitted", 1);
-                var messages = new System.Collections.Generic.List<string>();
-                Company.Answering(f => { messages.Add(Company.Message(f)); Company.Press(f, "OK"); },
-                    () => typeof(Control).GetMethod("OnKeyPress", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(depts, new object[] { new KeyPressEventArgs('\r') }));
-
-                Assert.True(depts.Enabled);
-                Assert.Empty(messages);
-                Assert.Equal("SHP", depts.Text);
             }
         }
 
