@@ -81,7 +81,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.cmbAccountID.Splits[0].DisplayColumns["accountName"].AutoSize();
             this.cmbAccountID.Splits[0].DisplayColumns["accountName"].AutoSize();
             this.cmbAccountID.ValueMember = "accountNumber";
-            this.cmbAccountID.DisplayMember = "accountName";
+            this.cmbAccountID.DisplayMember = "accountNumber";
             this.cmbAccountID.ColumnHeaders = false;
             this.cmbAccountID.ExtendRightColumn = true;
             int dropDownWidthCol1 = this.getDropDownWidthCol1(cmbAccountID, "accountName");
@@ -116,7 +116,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.cmbDept.Splits[0].DisplayColumns["departmentName"].Style.HorizontalAlignment = 
                 C1.Win.C1List.AlignHorzEnum.General;
             this.cmbDept.ValueMember = "departmentID";
-            this.cmbDept.DisplayMember = "departmentName";
+            this.cmbDept.DisplayMember = "departmentID";
             this.cmbDept.ColumnHeaders = false;
             this.cmbDept.ExtendRightColumn = true;
             int dropDownWidthCol1 = this.getDropDownWidthCol1(cmbDept, "departmentID");

@@ -365,7 +365,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     if (this.cmbDept.Text != string.Empty)
                     {
                         
-                            MainDepartmentsTable dt = depts.Find(i => i.departmentID == this.cmbDept.Text);
+                            MainDepartmentsTable dt = depts.Find(i => i.departmentName == this.cmbDept.Text);
                             //this department is invalid
                             if (dt == null)
                             {
@@ -404,7 +404,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    MainDepartmentsTable dt = depts.Find(i => i.departmentID == this.cmbDept.Text);
+                    MainDepartmentsTable dt = depts.Find(i => i.departmentName == this.cmbDept.Text);
                     if (dt != null)
                     {
                         ro.idDept = dt.id;

@@ -60,7 +60,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountNumber"].AutoSize();
                 this.cmbCashAccountNumber.Splits[0].DisplayColumns["accountName"].AutoSize();
                 this.cmbCashAccountNumber.ValueMember = "accountNumber";
-                this.cmbCashAccountNumber.DisplayMember = "accountName";
+                this.cmbCashAccountNumber.DisplayMember = "accountNumber";
                 this.cmbCashAccountNumber.ColumnHeaders = false;
                 this.cmbCashAccountNumber.ExtendRightColumn = true;
                 // Sizes the drop-down to fit the widest "number: description" entry, so

@@ -243,7 +243,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDebitAccount.Splits[0].DisplayColumns["accountNumber"].AutoSize();
             cmbDebitAccount.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbDebitAccount.ValueMember = "accountNumber";
-            cmbDebitAccount.DisplayMember = "accountName";
+            cmbDebitAccount.DisplayMember = "accountNumber";
             cmbDebitAccount.ColumnHeaders = false;
             cmbDebitAccount.ExtendRightColumn = true;
 
@@ -268,7 +268,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbCreditAccount.Splits[0].DisplayColumns["accountNumber"].AutoSize();
             cmbCreditAccount.Splits[0].DisplayColumns["accountName"].AutoSize();
             cmbCreditAccount.ValueMember = "accountNumber";
-            cmbCreditAccount.DisplayMember = "accountName";
+            cmbCreditAccount.DisplayMember = "accountNumber";
             cmbCreditAccount.ColumnHeaders = false;
             cmbCreditAccount.ExtendRightColumn = true;
             

@@ -143,7 +143,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbAccounts.Splits[0].DisplayColumns["accountType"].Visible = false;
             cmbAccounts.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
             cmbAccounts.ValueMember = "id";
-            cmbAccounts.DisplayMember = "accountName";
+            cmbAccounts.DisplayMember = "accountNumber";
             cmbAccounts.ColumnHeaders = false;
             cmbAccounts.ExtendRightColumn = true;
             
