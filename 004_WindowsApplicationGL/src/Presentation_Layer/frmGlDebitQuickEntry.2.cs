@@ -376,7 +376,6 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (rowIdx != 0)
             {
                 grd[grd.Row, "invNo"] = (System.String)grd.GetData(rowIdx, "invNo");
-                grd[grd.Row, "invNo"] = (System.String)grd.GetData(rowIdx, "invNo");
                 grd[grd.Row, "vendorDescription"] = (System.String)grd.GetData(rowIdx, "vendorDescription");
                 if (grd[grd.Row, "Amount"] != null)
                     grd[grd.Row, "Amount"] = (global::System.Int64)grd.GetData(rowIdx, "Amount");
