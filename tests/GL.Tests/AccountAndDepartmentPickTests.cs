@@ -10,6 +10,7 @@ using C1.Win.C1Input;
 using C1.Win.C1List;
 using WindowsApplication_GL.Business_Layer;
 using WindowsApplication_GL.Presentation_Layer;
+using static GL.Tests.GLCompany;
 
 namespace GL.Tests
 {
@@ -67,62 +68,6 @@ namespace GL.Tests
 
         private static string Amount(decimal amount) => amount.ToString("#,##0.00");
 
-        /// <summary>Picks a row of a combo's list the way a click on it does.</summary>
-        private static void Pick<T>(C1Combo combo, Func<T, bool> row)
-        {
-            int index = ((IEnumerable<T>)combo.DataSource).ToList().FindIndex(r => row(r));
-            GLCompany.Answering(() => typeof(C1Combo).GetMethod("Commit", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(combo, new object[] { index }));
-        }
-
-        private static IEnumerable<Control> All(Control c) => c.Controls.Cast<Control>().SelectMany(x => new[] { x }.Concat(All(x)));
-
-        /// <summary>Runs a job, handing each window it shows to answer once.</summary>
-        private static void Answering(Action job, Action<Form> answer)
-        {
-            var seen = new HashSet<Form>();
-            using (var timer = new Timer { Interval = 150 })
-            {
-                timer.Tick += (sender, e) =>
-                {
-                    foreach (Form f in Application.OpenForms.Cast<Form>().Where(w => w.Modal && w.Visible).ToList().Where(seen.Add))
-                        f.BeginInvoke(new Action(() => answer(f)));
-                };
-                timer.Start();
-                job();
-            }
-        }
-
-        /// <summary>The text of the report a job previews (Save PDF, read back with pdftotext).</summary>
-        private string Printed(Action job)
-        {
-            string pdf = Path.Combine(company.Folder, "pick-" + Guid.NewGuid().ToString("N") + ".pdf");
-            Answering(job, f =>
-            {
-                ToolStripItem save = All(f).OfType<ToolStrip>().SelectMany(t => t.Items.Cast<ToolStripItem>()).FirstOrDefault(i => i.Text == "Save PDF");
-                Label name = All(f).OfType<Label>().FirstOrDefault(l => l.Text == "File name:");
-                if (save != null)
-                    save.PerformClick();
-                else if (name != null)
-                {
-                    All(f).OfType<ComboBox>().First(c => c.Top == name.Top).Text = pdf;
-                    All(f).OfType<Button>().First(b => b.Text.Replace("&", "") == "Save").PerformClick();
-                    return;
-                }
-                f.Close();
-            });
-            Assert.True(File.Exists(pdf), "no report was previewed");
-            Process p = Process.Start(new ProcessStartInfo("pdftotext", "-layout \"" + pdf + "\" -") { UseShellExecute = false, RedirectStandardOutput = true });
-            string text = p.StandardOutput.ReadToEnd();
-            p.WaitForExit();
-            return text;
-        }
-
-        private static void SetDates(Form options, DateTime start, DateTime end)
-        {
-            GLCompany.Field<C1DateEdit>(options, "dateStarting").Value = start;
-            GLCompany.Field<C1DateEdit>(options, "dateEnding").Value = end;
-        }
-
         [Fact]
         public void AccountActivity_PrintsTheAccountPickedForAllDepartmentsAndForTheDepartmentPicked()
         {
@@ -136,7 +81,7 @@ namespace GL.Tests
                 Pick<ChartOfAccountsTable>(GLCompany.Field<C1Combo>(options, "cmbAccountID"), c => c.accountNumber == 1010);
                 if (department)
                     Pick<MainDepartmentsTable>(GLCompany.Field<C1Combo>(options, "cmbDept"), d => d.departmentID == "20");
-                printed.Add(Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty)));
+                printed.Add(company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty)));
                 options.Dispose();
             }
 
@@ -173,7 +118,7 @@ namespace GL.Tests
                 Pick<ChartOfAccountsTable>(GLCompany.Field<C1Combo>(options, "cmbDebitAccount"), c => c.accountNumber == 7530);
                 Pick<ChartOfAccountsTable>(GLCompany.Field<C1Combo>(options, "cmbCreditAccount"), c => c.accountNumber == 1010);
 
-                string text = Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+                string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
 
                 Assert.Contains("7530", text);
                 Assert.Contains("2001", text);
@@ -203,7 +148,7 @@ namespace GL.Tests
             GLCompany.Field<C1DateEdit>(options, "dateAsOf").Value = new DateTime(2026, 6, 30);
             Pick<MainDepartmentsTable>(GLCompany.Field<C1Combo>(options, "cmbDept"), d => d.departmentID == "10");
 
-            string text = Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+            string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
 
             Assert.Contains("Cash - General", text);
             Assert.Contains(Amount(1000m), text);

@@ -9,6 +9,7 @@ using C1.Win.C1Input;
 using C1.Win.C1List;
 using WindowsApplication_GL.Business_Layer;
 using WindowsApplication_GL.Presentation_Layer;
+using static GL.Tests.GLCompany;
 
 namespace GL.Tests
 {
@@ -85,15 +86,6 @@ namespace GL.Tests
                 job();
             }
             return shown;
-        }
-
-        /// <summary>Types a cell's text into the grid's editor and leaves the cell (AfterEdit runs).</summary>
-        private static void Type(C1FlexGrid grid, int row, string col, string text)
-        {
-            const BindingFlags flags = BindingFlags.Instance | BindingFlags.NonPublic;
-            Assert.True((bool)typeof(C1FlexGrid).GetMethod("StartEditing", flags).Invoke(grid, new object[] { row, grid.Cols[col].Index, text, false }));
-            grid.Editor.Text = text;
-            typeof(C1FlexGrid).GetMethod("FinishEditing", flags).Invoke(grid, new object[] { false });
         }
 
         [Theory]

@@ -1,10 +1,14 @@
 using System;
 using System.Collections.Generic;
+using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using System.Xml.Linq;
+using C1.Win.C1FlexGrid;
+using C1.Win.C1Input;
+using C1.Win.C1List;
 using WindowsApplication_GL;
 
 namespace GL.Tests
@@ -117,6 +121,73 @@ namespace GL.Tests
                 timer.Start();
                 job();
             }
+        }
+
+        /// <summary>Picks a row of a combo's list the way a click on it does.</summary>
+        public static void Pick<T>(C1Combo combo, Func<T, bool> row)
+        {
+            int index = ((IEnumerable<T>)combo.DataSource).ToList().FindIndex(r => row(r));
+            Answering(() => typeof(C1Combo).GetMethod("Commit", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(combo, new object[] { index }));
+        }
+
+        /// <summary>A control and every control inside it.</summary>
+        public static IEnumerable<Control> All(Control c) => c.Controls.Cast<Control>().SelectMany(x => new[] { x }.Concat(All(x)));
+
+        /// <summary>Runs a job, handing each window it shows to answer once.</summary>
+        public static void Answering(Action job, Action<Form> answer)
+        {
+            var seen = new HashSet<Form>();
+            using (var timer = new Timer { Interval = 150 })
+            {
+                timer.Tick += (sender, e) =>
+                {
+                    foreach (Form f in Application.OpenForms.Cast<Form>().Where(w => w.Modal && w.Visible).ToList().Where(seen.Add))
+                        f.BeginInvoke(new Action(() => answer(f)));
+                };
+                timer.Start();
+                job();
+            }
+        }
+
+        /// <summary>The text of the report a job previews (Save PDF, read back with pdftotext).</summary>
+        public string Printed(Action job)
+        {
+            string pdf = Path.Combine(Folder, "report-" + Guid.NewGuid().ToString("N") + ".pdf");
+            Answering(job, f =>
+            {
+                ToolStripItem save = All(f).OfType<ToolStrip>().SelectMany(t => t.Items.Cast<ToolStripItem>()).FirstOrDefault(i => i.Text == "Save PDF");
+                Label name = All(f).OfType<Label>().FirstOrDefault(l => l.Text == "File name:");
+                if (save != null)
+                    save.PerformClick();
+                else if (name != null)
+                {
+                    All(f).OfType<ComboBox>().First(c => c.Top == name.Top).Text = pdf;
+                    All(f).OfType<Button>().First(b => b.Text.Replace("&", "") == "Save").PerformClick();
+                    return;
+                }
+                f.Close();
+            });
+            Assert.True(File.Exists(pdf), "no report was previewed");
+            Process p = Process.Start(new ProcessStartInfo("pdftotext", "-layout \"" + pdf + "\" -") { UseShellExecute = false, RedirectStandardOutput = true });
+            string text = p.StandardOutput.ReadToEnd();
+            p.WaitForExit();
+            return text;
+        }
+
+        /// <summary>Sets an options screen's starting and ending dates.</summary>
+        public static void SetDates(Form options, DateTime start, DateTime end)
+        {
+            Field<C1DateEdit>(options, "dateStarting").Value = start;
+            Field<C1DateEdit>(options, "dateEnding").Value = end;
+        }
+
+        /// <summary>Types a cell's text into the grid's editor and leaves the cell (AfterEdit runs).</summary>
+        public static void Type(C1FlexGrid grid, int row, string col, string text)
+        {
+            const BindingFlags flags = BindingFlags.Instance | BindingFlags.NonPublic;
+            Assert.True((bool)typeof(C1FlexGrid).GetMethod("StartEditing", flags).Invoke(grid, new object[] { row, grid.Cols[col].Index, text, false }));
+            grid.Editor.Text = text;
+            typeof(C1FlexGrid).GetMethod("FinishEditing", flags).Invoke(grid, new object[] { false });
         }
 
         /// <summary>Calls a method of a GL screen as its control would (a handler, a builder).</summary>

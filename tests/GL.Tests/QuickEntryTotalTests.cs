@@ -6,6 +6,7 @@ using C1.Win.C1FlexGrid;
 using C1.Win.C1Input;
 using C1.Win.C1List;
 using WindowsApplication_GL.Presentation_Layer;
+using static GL.Tests.GLCompany;
 
 namespace GL.Tests
 {
@@ -16,15 +17,6 @@ namespace GL.Tests
     [Collection("GL company")]
     public class QuickEntryTotalTests
     {
-        /// <summary>Types a cell's text into its editor and leaves it, as the keyboard does.</summary>
-        private static void Type(C1FlexGrid grid, int row, string col, string text)
-        {
-            const BindingFlags flags = BindingFlags.Instance | BindingFlags.NonPublic;
-            Assert.True((bool)typeof(C1FlexGrid).GetMethod("StartEditing", flags).Invoke(grid, new object[] { row, grid.Cols[col].Index, text, false }));
-            grid.Editor.Text = text;
-            typeof(C1FlexGrid).GetMethod("FinishEditing", flags).Invoke(grid, new object[] { false });
-        }
-
         /// <summary>Types lines of 180 and 20 on account 7510 and gives the total box's text.</summary>
         private static string Total(Form quick, string grid, string account, string amount)
         {

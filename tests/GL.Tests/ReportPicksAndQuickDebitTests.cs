@@ -11,6 +11,7 @@ using C1.Win.C1List;
 using CoolPrintPreview;
 using WindowsApplication_GL.Business_Layer;
 using WindowsApplication_GL.Presentation_Layer;
+using static GL.Tests.GLCompany;
 
 namespace GL.Tests
 {
@@ -47,54 +48,6 @@ namespace GL.Tests
             }
         }
 
-        /// <summary>Picks a row of a combo's list the way a click on it does.</summary>
-        private static void Pick<T>(C1Combo combo, Func<T, bool> row)
-        {
-            int index = ((IEnumerable<T>)combo.DataSource).ToList().FindIndex(r => row(r));
-            GLCompany.Answering(() => typeof(C1Combo).GetMethod("Commit", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(combo, new object[] { index }));
-        }
-
-        private static IEnumerable<Control> All(Control c) => c.Controls.Cast<Control>().SelectMany(x => new[] { x }.Concat(All(x)));
-
-        /// <summary>
-        /// The text of the report a job previews: the preview's Save PDF, the file name typed into
-        /// the save dialog, the PDF read back with pdftotext (other windows are closed).
-        /// </summary>
-        private string Printed(Action job)
-        {
-            string pdf = Path.Combine(company.Folder, "report-" + Guid.NewGuid().ToString("N") + ".pdf");
-            var answered = new HashSet<Form>();
-            using (var timer = new Timer { Interval = 150 })
-            {
-                timer.Tick += (sender, e) =>
-                {
-                    foreach (Form f in Application.OpenForms.Cast<Form>().Where(w => w.Modal && w.Visible).ToList().Where(answered.Add))
-                        f.BeginInvoke(new Action(() =>
-                        {
-                            if (f is CoolPrintPreviewDialog)
-                            {
-                                All(f).OfType<ToolStrip>().SelectMany(t => t.Items.Cast<ToolStripItem>()).First(i => i.Text == "Save PDF").PerformClick();
-                                f.Close();
-                            }
-                            else if (f.GetType().FullName == "System.Windows.Forms.CommonDialog+DialogForm")
-                            {
-                                Label name = All(f).OfType<Label>().First(l => l.Text == "File name:");
-                                All(f).OfType<ComboBox>().First(c => c.Top == name.Top).Text = pdf;
-                                All(f).OfType<Button>().First(b => b.Text.Replace("&", "") == "Save").PerformClick();
-                            }
-                            else f.Close();
-                        }));
-                };
-                timer.Start();
-                job();
-            }
-            Assert.True(File.Exists(pdf), "no report was previewed");
-            Process p = Process.Start(new ProcessStartInfo("pdftotext", "-layout \"" + pdf + "\" -") { UseShellExecute = false, RedirectStandardOutput = true });
-            string text = p.StandardOutput.ReadToEnd();
-            p.WaitForExit();
-            return text;
-        }
-
         /// <summary>Runs a job and gives the text of each message box it shows (each closed at once).</summary>
         private static List<string> Messages(Action job)
         {
@@ -115,21 +68,6 @@ namespace GL.Tests
             return shown;
         }
 
-        /// <summary>Types a cell's text into the grid's editor and leaves the cell (AfterEdit runs).</summary>
-        private static void Type(C1FlexGrid grid, int row, string col, string text)
-        {
-            const BindingFlags flags = BindingFlags.Instance | BindingFlags.NonPublic;
-            Assert.True((bool)typeof(C1FlexGrid).GetMethod("StartEditing", flags).Invoke(grid, new object[] { row, grid.Cols[col].Index, text, false }));
-            grid.Editor.Text = text;
-            typeof(C1FlexGrid).GetMethod("FinishEditing", flags).Invoke(grid, new object[] { false });
-        }
-
-        private static void SetDates(Form options, DateTime start, DateTime end)
-        {
-            GLCompany.Field<C1DateEdit>(options, "dateStarting").Value = start;
-            GLCompany.Field<C1DateEdit>(options, "dateEnding").Value = end;
-        }
-
         [Fact]
         public void GeneralLedgerReport_PrintsTheAccountsPickedFromTheStartAndEndLists()
         {
@@ -142,7 +80,7 @@ namespace GL.Tests
             Pick<ChartOfAccountsTable>(end, c => c.accountNumber == 3010);
             Assert.Equal(new[] { "1010", "3010" }, new[] { start.Text, end.Text });
 
-            string text = Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+            string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
 
             Assert.Contains("Cash - General", text);
             Assert.Contains("Sales", text);
@@ -171,7 +109,7 @@ namespace GL.Tests
             SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
             Pick<MainVendorTable>(GLCompany.Field<C1Combo>(options, "cmbVendorId"), v => v.vendorID == "BOLT");
 
-            string text = Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+            string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
 
             Assert.Contains("Bolt Hardware", text);
             Assert.Contains("2002", text);
@@ -207,7 +145,7 @@ namespace GL.Tests
                     SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
                     if (department)
                         Pick<MainDepartmentsTable>(GLCompany.Field<C1Combo>(options, "cmbDept"), d => d.departmentID == "10");
-                    printed.Add(Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty)));
+                    printed.Add(company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty)));
                     options.Dispose();
                 }
 
