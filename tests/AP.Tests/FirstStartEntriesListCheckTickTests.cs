@@ -61,15 +61,16 @@ namespace AP.Tests
         [InlineData("rbImportCOA")]
         public void FirstStart_ChartOfTheOption_NoToTheGLSetupQuestion_OpensTheMainWindow(string option)
         {
-            using (var other = option == "rbImportCOA" ? Company.WithChart() : null)
             using (var co = new Company())
             {
-                if (other != null)
-                {
-                    using (var db = other.Context()) { db.Main_BusinessInfo.InsertOnSubmit(new Main_BusinessInfo { BusinessID = "02", BusinessName = "Other Co" }); db.SubmitChanges(); }
-                    System.IO.Directory.CreateDirectory(System.IO.Path.Combine(co.Folder, "02"));
-                    System.IO.File.Copy(other.DatabaseFile, System.IO.Path.Combine(co.Folder, "02", "MyDatabase.sdf"));
-                }
+                // The company to import from is made, and its windows ended, before this start.
+                if (option == "rbImportCOA")
+                    using (var other = Company.WithChart())
+                    {
+                        using (var db = other.Context()) { db.Main_BusinessInfo.InsertOnSubmit(new Main_BusinessInfo { BusinessID = "02", BusinessName = "Other Co" }); db.SubmitChanges(); }
+                        System.IO.Directory.CreateDirectory(System.IO.Path.Combine(co.Folder, "02"));
+                        System.IO.File.Copy(other.DatabaseFile, System.IO.Path.Combine(co.Folder, "02", "MyDatabase.sdf"));
+                    }
                 var seen = new System.Collections.Generic.HashSet<Type>();
                 co.Start(f =>
                 {
