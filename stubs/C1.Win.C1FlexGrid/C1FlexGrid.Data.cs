@@ -66,7 +66,7 @@ namespace C1.Win.C1FlexGrid
                 else
                 {
                     foreach (Column c in _cols._list)
-                        if (c.Name != null && c.Index >= _cols.Fixed) c._property = props.Find(c.Name, true);
+                        if (c.Name != null && c.Index >= _cols.Fixed) c._property = props.Find(c._dataField ?? c.Name, true);
                 }
             }
             LoadBoundRows();

@@ -10,6 +10,7 @@
 //   Entries may be separated by tabs, spaces or line breaks. Attributes, separated by ';':
 //     Name:"Amount"          the name code uses: Cols["Amount"], grid[r, "Amount"], GetData(r, "Amount")
 //     Caption:"Amount Due"   header text (defaults to the Name)
+//     DataField:"amount"     the property or field of the bound data the column shows (defaults to the Name)
 //     Width:80   Visible:False   AllowEditing:False   AllowSorting:False
 //     DataType:System.Decimal   (any type name Type.GetType knows: System.String, System.Int64,
 //                                System.DateTime, System.Boolean...; Boolean columns show check boxes)
@@ -73,6 +74,7 @@ namespace C1.Win.C1FlexGrid
                 {
                     case "name": col.Name = v; break;
                     case "caption": col.Caption = v; break;
+                    case "datafield": col._dataField = v; break;
                     case "width": if (int.TryParse(v, out int w)) col.Width = w; break;
                     case "visible": if (bool.TryParse(v, out bool vis)) col.Visible = vis; break;
                     case "allowediting": if (bool.TryParse(v, out bool ed)) col.AllowEditing = ed; break;

@@ -148,6 +148,7 @@ namespace C1.Win.C1FlexGrid
         private TextAlignEnum? _textAlign;
         private IDictionary _dataMap;
         internal PropertyDescriptor _property;
+        internal string _dataField;
 
         internal Column(C1FlexGrid grid) : base(grid) { }
 

@@ -294,7 +294,7 @@ namespace GL.Tests
         }
 
         [Fact]
-        public void ResetFlags_ClearsTheClearedFlagsOfTheAccountsEntries()
+        public void ResetFlags_ListsTheEntriesAndResetsTheFlagOfTheOneTickedOff()
         {
             using (MyDatabaseContext db = company.Db())
             {
@@ -305,14 +305,18 @@ namespace GL.Tests
             var options = new Options { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), startAccountNumber = 1010, endAccountNumber = 1010 };
             frmBankReconciliationResetFlags reset = null;
             GLCompany.Answering(() => reset = new frmBankReconciliationResetFlags(options));
+            C1FlexGrid deposits = GLCompany.Field<C1FlexGrid>(reset, "grdBankReconcilationDebits"), checks = GLCompany.Field<C1FlexGrid>(reset, "grdBankReconcilationCredits");
+            Func<C1FlexGrid, string> shown = grid => string.Join("|", new[] { "Cleared", "EntryDate", "Description", "Amount" }.Select(c => grid.GetDataDisplay(1, c)));
 
-            GLCompany.Call(reset, "btnClearAll_Click", null, EventArgs.Empty);
+            Assert.Equal("True|" + new DateTime(2026, 6, 15).ToString("d") + "|Cash sale|" + 1000m.ToString("N2"), shown(deposits));
             GLCompany.Call(reset, "btnNext_Click", null, EventArgs.Empty);
-            GLCompany.Call(reset, "btnClearAll_Click", null, EventArgs.Empty);
+            Assert.Equal("True|" + new DateTime(2026, 6, 15).ToString("d") + "|June rent|" + 400m.ToString("N2"), shown(checks));
+            GLCompany.Call(checks, "ToggleCheck", 1, checks.Cols["Cleared"].Index); // the tick clicked off
             AnsweringYes(() => GLCompany.Call(reset, "btnOk_Click", null, EventArgs.Empty));
 
             using (MyDatabaseContext db = company.Db())
-                Assert.All(db.GL_LedgerDetails.Where(d => d.IdAccount == company.AccountId(1010) && d.GL_Ledger.EntryDate.Value.Month == 6).ToList(), d => Assert.False(d.Cleared));
+                Assert.Equal("Cash sale True,June rent False", string.Join(",", db.GL_LedgerDetails.Where(d => d.IdAccount == company.AccountId(1010) && d.GL_Ledger.EntryDate.Value.Month == 6)
+                    .OrderBy(d => d.Id).Select(d => d.GL_Ledger.VendorItemDesc + " " + d.Cleared)));
         }
 
         [Fact]
