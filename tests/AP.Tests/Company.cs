@@ -189,7 +189,10 @@ namespace AP.Tests
 
         public void Dispose()
         {
-            foreach (Form f in Application.OpenForms.Cast<Form>().ToList()) f.Dispose();
+            // Also the dialogs answered: Mono only hides a closed dialog and drops it from OpenForms, and its
+            // finalizer would lay out the window owning it (a message box's) once that window's fonts are gone.
+            foreach (Form f in answered.Concat(Application.OpenForms.Cast<Form>()).ToList()) f.Dispose();
+            answered.Clear();
             GC.Collect();
             GC.WaitForPendingFinalizers();
             Directory.Delete(Folder, true);
@@ -223,6 +226,7 @@ namespace AP.Tests
                 {
                     if (handled.Contains(f)) continue;
                     handled.Add(f);
+                    answered.Add(f);
                     f.BeginInvoke(new Action(() =>
                     {
                         try { answer(f); }
@@ -236,7 +240,7 @@ namespace AP.Tests
             finally { timer.Stop(); timer.Dispose(); }
             if (failure != null) throw new InvalidOperationException("Answering a window failed", failure);
         }
-        static readonly HashSet<Form> handled = new HashSet<Form>();
+        static readonly HashSet<Form> handled = new HashSet<Form>(), answered = new HashSet<Form>();
 
         /// <summary>The text of a message box, or null when the window is no message box.</summary>
         public static string Message(Form f)
