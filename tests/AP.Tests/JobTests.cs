@@ -327,6 +327,8 @@ namespace AP.Tests
                 {
                     if (f is frmAPUnpostSelectedGLEntriesCashBasis select)
                     {
+                        // Unpost with nothing ticked answers that no records were updated; the entry ticked next is still found.
+                        Company.Press(select, "btnUnpost");
                         Company.Field<C1.Win.C1FlexGrid.C1FlexGrid>(select, "grdSelectGLEntries")[1, "Select"] = true;
                         Company.Press(select, "btnUnpost");
                     }

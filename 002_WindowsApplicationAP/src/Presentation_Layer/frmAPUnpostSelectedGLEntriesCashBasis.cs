@@ -128,6 +128,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             }
 
             // keep only the marked items
+            var allEntries = glLedgerUnpostEntries;
             glLedgerUnpostEntries = glLedgerUnpostEntries.FindAll(i => i.ledgerTypeEntries == 1);
 
             // unpost
@@ -135,6 +136,8 @@ namespace WindowsApplication_AP.Presentation_Layer
                 FixGLEntryOnly();
             else
                 UnpostAPEntriesFromGLCashBasisHandler();
+
+            glLedgerUnpostEntries = allEntries;
         }
 
         /// <summary>
@@ -181,23 +184,22 @@ namespace WindowsApplication_AP.Presentation_Layer
                 // Entries without a payment are skipped and not counted in recCount.
                 if (apPayment != null)
                 {
-                    recCount += 1;
-
-                    var apPaymentsDetailsList = apc.populateAPPaymentsDetailsByIdAPPayments(apPayment.id);
-
-                    foreach (var child in apPaymentsDetailsList)
-                    {
-                        var apLedger = apc.populateAPLedger(child.idAPLedger);
-
-                        UpdateAPLedger(apLedger);
-                    }
-
                     var checkRegister = apc.populateMainCheckRegister(parent.idMainCheckRegister);
 
-                    // Payable items are unposted before this check, so an entry with no check
-                    // register leaves its payment posted and its GL entry in place.
+                    // An entry with no check register is left untouched and not counted.
                     if (checkRegister != null)
                     {
+                        recCount += 1;
+
+                        var apPaymentsDetailsList = apc.populateAPPaymentsDetailsByIdAPPayments(apPayment.id);
+
+                        foreach (var child in apPaymentsDetailsList)
+                        {
+                            var apLedger = apc.populateAPLedger(child.idAPLedger);
+
+                            UpdateAPLedger(apLedger);
+                        }
+
                         // update parent tables
                         if (apPayment != null) UpdateAPPayments(apPayment);
                         // The payment's idLedger is cleared before the ledger is deleted, so no
