@@ -13,7 +13,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         string formatAmount(decimal amount)
         {
-                        if (glSetUp.useSpecialSymbols) return amount.ToString("100#,##0.00;-#,#.00");
+                        if (glSetUp.useSpecialSymbols) return amount.ToString("#,##0.00;-#,#.00");
             else return amount.ToString("#,##0.00");
         }
 
@@ -23,7 +23,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // flag itself for values that are not negative.
             if (glSetUp.useSpecialSymbols) return setPercentageBracket(amount);
             else if (hidePercentSign) return amount.ToString("#,##0.00");
-            else return amount.ToString("#,##0.00") + @"\%;-#,#.00";
+            else return amount.ToString("#,##0.00") + "%";
 
         }
 
@@ -33,7 +33,7 @@ namespace WindowsApplication_GL.Presentation_Layer
       // to the plain branches below.
       if (amount < 0) return amount.ToString("100#,##0.00" + @"\%;-#,#.00");
             else if (hidePercentSign) return amount.ToString("#,##0.00");
-        else return amount.ToString("#,##0.00") + @"\%;-#,#.00";
+        else return amount.ToString("#,##0.00") + "%";
         }
 
         protected override void Dispose(bool disposing)
