@@ -13,7 +13,8 @@ namespace GL.Tests
 {
     /// <summary>
     /// One test a job of GL's ribbon, each through the screen the ribbon opens, on the company of
-    /// GLCompany: the start, check writing, journals, the trial balance and the income statement.
+    /// GLCompany: the start, check writing, journals, the trial balance, the income statement and the
+    /// budget comparative statement.
     /// </summary>
     [Collection("GL company")]
     public class JobTests
@@ -115,6 +116,41 @@ namespace GL.Tests
             Assert.Equal(1000m, rows.Single(r => r.accountName.Trim() == "Sales" && r.fromToAccountTotal != 0).fromToAccountTotal);
             Assert.Equal(400m, rows.Single(r => r.accountName.Trim() == "Rent").fromToAccountTotal);
             Assert.Contains(rows, r => r.fromToAccountTotal == 600m);
+        }
+
+        [Fact]
+        public void BudgetComparativeStatement_PrintsTheAmountsAndPercentages()
+        {
+            using (MyDatabaseContext db = company.Db())
+            {
+                // Special symbols on; the percentage columns print when credits come first.
+                GL_Setup setup = db.GL_Setup.Single();
+                setup.UseSpecialSymbols = setup.CreditFirstByDefault = true;
+                db.GL_Budget.InsertOnSubmit(new GL_Budget { IdChartOfAccounts = company.AccountId(3010), IdDepartment = 0, Year = 2026, Month = 6, MonthlyAmount = 800m, YearlyAmount = 9600m });
+                db.SubmitChanges();
+            }
+            try
+            {
+                frmBudgetComparativeReportOptionsNew options = null;
+                GLCompany.Answering(() => options = new frmBudgetComparativeReportOptionsNew());
+                GLCompany.SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
+
+                string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+
+                Assert.Matches(@"Sales +1,000\.00 +800\.00 +200\.00 25\.00%", text);
+                Assert.Matches(@"Rent +400\.00 +0\.00 +400\.00 0\.00%", text);
+                options.Dispose();
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    GL_Setup setup = db.GL_Setup.Single();
+                    setup.UseSpecialSymbols = setup.CreditFirstByDefault = false;
+                    db.GL_Budget.DeleteAllOnSubmit(db.GL_Budget);
+                    db.SubmitChanges();
+                }
+            }
         }
     }
 }

@@ -21,7 +21,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         string formatAmount(decimal amount)
         {
-            if (glSetUp.useSpecialSymbols) return amount.ToString("100#,##0.00;-#,#.00");
+            if (glSetUp.useSpecialSymbols) return amount.ToString("#,##0.00;-#,#.00");
             else return amount.ToString("#,##0.00");
         }
 
@@ -29,14 +29,14 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             if (glSetUp.useSpecialSymbols) return setPercentageBracket(amount);
             else if (hidePercentSign) return amount.ToString("#,##0.00");
-            else return amount.ToString("#,##0.00") + @"\%;-#,#.00";
+            else return amount.ToString("#,##0.00") + "%";
         }
 
         string setPercentageBracket(decimal amount)
         {
             if (amount < 0) return amount.ToString("100#,##0.00" + @"\%;-#,#.00");
             else if (hidePercentSign) return amount.ToString("#,##0.00");
-            else return amount.ToString("#,##0.00") + @"\%;-#,#.00";
+            else return amount.ToString("#,##0.00") + "%";
         }
 
         /// <summary>
