@@ -279,6 +279,7 @@ namespace AP.Tests
                     {
                         var grd = Company.Field<C1.Win.C1FlexGrid.C1FlexGrid>(select, "grdSelectGLEntries");
                         int row = Enumerable.Range(1, grd.Rows.Count - 1).Single(r => (decimal)grd[r, "Total Amount"] == 75.25m);
+                        Company.Press(select, "btnUnpost");
                         grd[row, "Select"] = true;
                         Company.Press(select, "btnUnpost");
                     }

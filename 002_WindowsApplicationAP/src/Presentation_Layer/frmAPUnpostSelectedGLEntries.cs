@@ -358,7 +358,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         /// <summary>
         /// Ticked rows mark their entry with ledgerTypeEntries = 1, and the list is then cut down
-        /// to those entries. After this click the form keeps only the previously ticked entries.
+        /// to those entries for the unpost; the form's list is whole again afterwards.
         /// Column 7 must hold the ledger id as a boxed long for the cast.
         /// </summary>
         private void btnUnpost_Click(object sender, EventArgs e)
@@ -375,9 +375,12 @@ namespace WindowsApplication_AP.Presentation_Layer
                 }
             }
 
+            var allEntries = glLedgerUnpostEntries;
             glLedgerUnpostEntries = glLedgerUnpostEntries.FindAll((i) => i.ledgerTypeEntries == 1);
 
             UnpostAPEntriesFromGLAccrualHandler();
+
+            glLedgerUnpostEntries = allEntries;
         }
 
         /// <summary>
