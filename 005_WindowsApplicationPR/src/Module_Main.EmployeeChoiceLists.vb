@@ -21,7 +21,7 @@ Partial Module Module_Main
     Friend listFederalAdditionalAmountType As Object = New List(Of String)({"Regular Withholding", "Fixed Amount", "Regular Plus Additional", "Regular Plus Percent of Gross", "Percent of Gross"})
     Friend listStateAdditionalAmountType As Object = New List(Of String)({"Regular Withholding", "Fixed Amount", "Regular Plus Additional", "Regular Plus Percent of Gross", "Percent of Gross"})
     ' The pay method, pre-tax and misc. deduction calculation texts the employee screens compare
-    ' their cells with when they save (PR_Employee.3), in the order of the codes they store.
+    ' their cells with when they save (PR_Employee.SaveGrids), in the order of the codes they store.
     Friend listPreTaxTypeCalculation As Object = New List(Of String)({StringResources.StringDecoder.GetString(969512), StringResources.StringDecoder.GetString(969534), StringResources.StringDecoder.GetString(969572), StringResources.StringDecoder.GetString(969614)})
     Friend listMiscDedTypeCalculation As Object = New List(Of String)({StringResources.StringDecoder.GetString(969760), StringResources.StringDecoder.GetString(969782), StringResources.StringDecoder.GetString(969800), StringResources.StringDecoder.GetString(969838), StringResources.StringDecoder.GetString(969880)})
     Friend listPayMethod As Object = New List(Of String)({StringResources.StringDecoder.GetString(969338), StringResources.StringDecoder.GetString(969354), StringResources.StringDecoder.GetString(969370), StringResources.StringDecoder.GetString(969394)})

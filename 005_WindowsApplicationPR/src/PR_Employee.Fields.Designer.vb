@@ -6,7 +6,7 @@ Partial Class PR_Employee
     End Sub
 
     ' The add and remove buttons of the pay type (1, 2), pre-tax (4, 3) and misc. deduction (6, 5)
-    ' grids, whose Click handlers are in PR_Employee.5/6; the layout above lacks them.
+    ' grids, whose Click handlers are in PR_Employee.Load/ButtonsAndChecks; the layout above lacks them.
     Friend WithEvents C1Button1 As C1.Win.C1Input.C1Button
     Friend WithEvents C1Button2 As C1.Win.C1Input.C1Button
     Friend WithEvents C1Button3 As C1.Win.C1Input.C1Button

@@ -1,7 +1,7 @@
 namespace WindowsApplication_GL.Presentation_Layer
 {
     /// <summary>
-    /// The names frmAddNewGLCheck.7.cs reads: the debit grid's columns, the messages of its
+    /// The names frmAddNewGLCheck.CheckPrinting.cs reads: the debit grid's columns, the messages of its
     /// checks, the parts of the printed amount and MICR line, and the captions of the lists it
     /// refreshes.
     /// </summary>

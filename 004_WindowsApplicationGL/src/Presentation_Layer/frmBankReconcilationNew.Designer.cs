@@ -11,7 +11,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 {
     /// <summary>
     /// The fields and constructors of the bank reconciliation wizard: the controls that
-    /// InitializeComponent (frmBankReconcilationNew.5.cs) builds, the lists the tabs work on, and
+    /// InitializeComponent (frmBankReconcilationNew.Layout.cs) builds, the lists the tabs work on, and
     /// the loading of the wizard's data, as the earlier version of the wizard (frmBankReconcilation)
     /// does it.
     /// </summary>
