@@ -1,3 +1,0 @@
-Partial Module Module_WA
-
-End Module
