@@ -89,7 +89,7 @@ namespace WindowsApplication_AP.Business_Layer
                                   invoiceNum = i.InvoiceNum,
                                   itemDescription = i.ItemDescription,
                                   paid = (bool)i.Paid,
-                                  postedToGL = (bool)i.PostedToGL,
+                                  postedToGL = i.PostedToGL == null ? false : (bool)i.PostedToGL,
                                   reccurring = (bool)i.Recurring,
                                   referenceNo = i.ReferenceNo,
                                   orderedBy = i.OrderedBy,
