@@ -28,8 +28,8 @@ namespace WindowsApplication_AP.Business_Layer
                                    orderby x.InvoiceDate
                                    select new APLedger
                                    {
-                                       // Nullable Paid, PostedToGL and Recurring are cast straight
-                                       // to bool; a null Recurring, or PostedToGL when it is null,
+                                       // Nullable Paid and Recurring are cast straight to bool;
+                                       // a null PostedToGL reads as false, but a null Recurring
                                        // makes the query throw, and the message box shows instead
                                        // of any rows.
                                        balance = (decimal)x.Balance,
@@ -43,7 +43,7 @@ namespace WindowsApplication_AP.Business_Layer
                                        invoiceNum = x.InvoiceNum,
                                        itemDescription = x.ItemDescription,
                                        paid = (bool)x.Paid,
-                                       postedToGL = (bool)x.PostedToGL,
+                                       postedToGL = (bool)(x.PostedToGL == null ? false : x.PostedToGL),
                                        reccurring = (bool)x.Recurring,
                                        referenceNo = x.ReferenceNo,
                                        orderedBy = x.OrderedBy,
