@@ -58,11 +58,10 @@ namespace WindowsApplication_AP.Business_Layer
                 {
                     APLedger ledger = new APLedger();
 
-                    // An explicit cast of a nullable value throws InvalidOperationException when
-                    // the column is null. The catch below then ends the whole read, and the user
-                    // gets only the rows mapped before that one.
-                    ledger.balance = (decimal)item.Balance;
-                    ledger.originalAmount = (decimal)item.OriginalAmount;
+                    // A null balance or amount maps to 0 and a null flag to false, so every row
+                    // in the range is kept.
+                    ledger.balance = item.Balance ?? 0;
+                    ledger.originalAmount = item.OriginalAmount ?? 0;
                     ledger.dueDate = item.DueDate;
                     ledger.id = item.Id;
                     ledger.datePostedGL = item.DatePostedGL;
@@ -73,9 +72,9 @@ namespace WindowsApplication_AP.Business_Layer
                     ledger.invoiceDate = item.InvoiceDate;
                     ledger.invoiceNum = item.InvoiceNum;
                     ledger.itemDescription = item.ItemDescription;
-                    ledger.paid = (bool)item.Paid;
-                    ledger.postedToGL = (bool)item.PostedToGL;
-                    ledger.reccurring = (bool)item.Recurring;
+                    ledger.paid = item.Paid ?? false;
+                    ledger.postedToGL = item.PostedToGL ?? false;
+                    ledger.reccurring = item.Recurring ?? false;
                     ledger.referenceNo = item.ReferenceNo;
                     ledger.orderedBy = item.OrderedBy;
                     ledger.changedDate = item.ChangedDate;
@@ -140,10 +139,8 @@ namespace WindowsApplication_AP.Business_Layer
                 {
                     APLedger ledger = new APLedger();
 
-                    // As in readAPLedger, a null Balance, OriginalAmount, Paid, PostedToGL or
-                    // Recurring throws here and cuts the result short at this row.
-                    ledger.balance = (decimal)item.Balance;
-                    ledger.originalAmount = (decimal)item.OriginalAmount;
+                    ledger.balance = item.Balance ?? 0;
+                    ledger.originalAmount = item.OriginalAmount ?? 0;
                     ledger.dueDate = item.DueDate;
                     ledger.id = item.Id;
                     ledger.datePostedGL = item.DatePostedGL;
@@ -152,9 +149,9 @@ namespace WindowsApplication_AP.Business_Layer
                     ledger.invoiceDate = item.InvoiceDate;
                     ledger.invoiceNum = item.InvoiceNum;
                     ledger.itemDescription = item.ItemDescription;
-                    ledger.paid = (bool)item.Paid;
-                    ledger.postedToGL = (bool)item.PostedToGL;
-                    ledger.reccurring = (bool)item.Recurring;
+                    ledger.paid = item.Paid ?? false;
+                    ledger.postedToGL = item.PostedToGL ?? false;
+                    ledger.reccurring = item.Recurring ?? false;
                     ledger.referenceNo = item.ReferenceNo;
                     ledger.orderedBy = item.OrderedBy;
                     ledger.changedDate = item.ChangedDate;
