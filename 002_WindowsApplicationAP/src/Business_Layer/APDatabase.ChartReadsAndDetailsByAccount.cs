@@ -151,8 +151,8 @@ namespace WindowsApplication_AP.Business_Layer
             return groupChartOfAccountsTable;
         }
         /// <summary>
-        /// A failed query also returns true after the message box, so "empty" can mean the ledger
-        /// could not be read.
+        /// A failed query returns false after the message box, so "empty" is only reported when
+        /// the ledger was read.
         /// </summary>
         public bool GlEntriesEmpty()
         {
@@ -169,6 +169,7 @@ namespace WindowsApplication_AP.Business_Layer
             catch (Exception e)
             {
                 MessageBox.Show(e.Message, "Error in GLEntriesEmpty()");
+                return false;
             }
             return true;
         }
