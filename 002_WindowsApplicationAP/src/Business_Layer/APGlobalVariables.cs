@@ -146,7 +146,7 @@ namespace WindowsApplication_AP.Business_Layer
                 // When several nodes match, the last one sets dataPath.
                 foreach (XmlNode node in applicationSettingsNodeList)
                 {
-                    dataPath = node.SelectSingleNode("\\setting[@name='DataPath']/value").InnerText;
+                    dataPath = node.SelectSingleNode("setting[@name='DataPath']/value").InnerText;
                 }
 
             } //if exists
