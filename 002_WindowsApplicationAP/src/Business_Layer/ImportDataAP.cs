@@ -345,6 +345,8 @@ namespace WindowsApplication_AP.Business_Layer
                 
                 decimal amount = 0;
 
+                apLedgerDetails = new List<AP_LedgerDetails>();
+
                 // Sums the invoice's GL lines, e.g. 40 + 60 = 100. The total only appears in the
                 // vendor error message; OriginalAmount is set again below from the same sum.
                 if (glInfoEntriesFiltered.Count > 0)
@@ -1028,9 +1030,10 @@ namespace WindowsApplication_AP.Business_Layer
             }
             catch (OleDbException ex)
             {
-                // On an OleDbException the message is shown and the rows read so far are returned.
-                // The import continues with them.
+                // On an OleDbException the message is shown and the exception is passed on, so
+                // the import stops.
                 MessageBox.Show(ex.Message, "Open OleDBConnection");
+                throw;
             }
 
 
@@ -1107,6 +1110,7 @@ namespace WindowsApplication_AP.Business_Layer
             catch (OleDbException ex)
             {
                 MessageBox.Show(ex.Message, "Open OleDBConnection");
+                throw;
             }
 
             return result;
@@ -1165,6 +1169,7 @@ namespace WindowsApplication_AP.Business_Layer
             catch (OleDbException ex)
             {
                 MessageBox.Show(ex.Message, "Open OleDBConnection");
+                throw;
             }
 
 
@@ -1240,6 +1245,7 @@ namespace WindowsApplication_AP.Business_Layer
             catch (OleDbException ex)
             {
                 MessageBox.Show(ex.Message, "Open OleDBConnection");
+                throw;
             }
 
             return apSetup;
