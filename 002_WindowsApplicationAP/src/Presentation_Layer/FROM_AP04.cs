@@ -226,62 +226,13 @@ namespace WindowsApplication_AP.Presentation_Layer
             List<ChartAccountDataTransfer> setUpData = new List<ChartAccountDataTransfer>();
             List<ChartAccountDataTransfer> setUpDataByGroup = new List<ChartAccountDataTransfer>();
           
-            // Assets group - 1
-            // Grab data from table by group number, insert header on first record and total account on last record.
-            setUpDataByGroup = setCoaGroupName(gcoas[0]);
-            setUpData.AddRange(setUpDataByGroup);
+            // Each group in turn: grab data from table by group number, insert header on first record and total account on last record.
+            foreach (GroupChartOfAccounts gcoa in gcoas)
+            {
+                setUpDataByGroup = setCoaGroupName(gcoa);
+                setUpData.AddRange(setUpDataByGroup);
+            }
 
-            // Liabilities group - 2
-            // Grab data from table by group number, insert header on first record and total account on last record.
-            setUpDataByGroup = setCoaGroupName(gcoas[1]);
-            setUpData.AddRange(setUpDataByGroup);
-
-            // Equity group - 3
-            // Grab data from table by group number, insert header on first record and total account on last record.
-            setUpDataByGroup = setCoaGroupName(gcoas[2]);
-            setUpData.AddRange(setUpDataByGroup);
-                        
-            // Nominal accounts
-            // Grab data from table by group number, insert header on first record and total account on last record.
-            setUpDataByGroup = setCoaGroupName(gcoas[3]);
-            setUpData.AddRange(setUpDataByGroup);
-            
-            // Expenses group - 5
-            // Grab data from table by group number, insert header on first record and total account on last record.
-            setUpDataByGroup = setCoaGroupName(gcoas[4]);
-            setUpData.AddRange(setUpDataByGroup);
-
-            // Cost Of Sales group - 6
-            // Grab data from table by group number, insert header on first record and total account on last record.
-            setUpDataByGroup = setCoaGroupName(gcoas[5]);
-            setUpData.AddRange(setUpDataByGroup);
-
-
-            // Revenue group - 7
-            // Grab data from table by group number, insert header on first record and total account on last record.
-            setUpDataByGroup = setCoaGroupName(gcoas[6]);
-            setUpData.AddRange(setUpDataByGroup);
-           
-
-            // Income group - 8
-            setUpDataByGroup = setCoaGroupName(gcoas[7]);
-            setUpData.AddRange(setUpDataByGroup);
-
-            // Surplus group - 9
-            setUpDataByGroup = setCoaGroupName(gcoas[8]);
-            setUpData.AddRange(setUpDataByGroup);
-
-            // Operating expenses group - 10
-            setUpDataByGroup = setCoaGroupName(gcoas[9]);
-            setUpData.AddRange(setUpDataByGroup);
-
-            // Uncategorized revenue group - 11
-            setUpDataByGroup = setCoaGroupName(gcoas[10]);
-            setUpData.AddRange(setUpDataByGroup);
-
-            // Uncategorized cost of sales - 12
-            setUpDataByGroup = setCoaGroupName(gcoas[11]);
-            setUpData.AddRange(setUpDataByGroup);            
             
             return setUpData;
         }
@@ -827,6 +778,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             // The checks run in order, and the first one that matches blocks the delete. Reserved
             // types and use in the AP ledger are checked before use in the main checking accounts.
             // Each lookup below goes back to the repository.
+            bool isGroupRow = sqlx.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(98666)) || sqlx.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(98674));
             if (result == DialogResult.Yes)
             {
                 if (sqlx.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(97994)) || sqlx.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(98000)))
@@ -835,19 +787,19 @@ namespace WindowsApplication_AP.Presentation_Layer
                         eSTtrkpk2xnMmkLUTv.eHJNYN113(98132),
                         MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 }
-                else if (reservedType(idAccount))
+                else if (!isGroupRow && reservedType(idAccount))
                 {
                     MessageBox.Show(eSTtrkpk2xnMmkLUTv.eHJNYN113(98148),
                     eSTtrkpk2xnMmkLUTv.eHJNYN113(98316),
                     MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 }
-                else if (AccountInAP(idAccount))
+                else if (!isGroupRow && AccountInAP(idAccount))
                 {
                     MessageBox.Show(eSTtrkpk2xnMmkLUTv.eHJNYN113(98332),
                     eSTtrkpk2xnMmkLUTv.eHJNYN113(98472),
                     MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 }
-                else if (accountInMainCheckingAccount(idAccount))
+                else if (!isGroupRow && accountInMainCheckingAccount(idAccount))
                 {
                     MessageBox.Show(eSTtrkpk2xnMmkLUTv.eHJNYN113(98488),
                     eSTtrkpk2xnMmkLUTv.eHJNYN113(98638),
