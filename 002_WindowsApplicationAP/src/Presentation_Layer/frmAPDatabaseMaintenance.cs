@@ -107,10 +107,15 @@ namespace WindowsApplication_AP.Presentation_Layer
             DateTime endingDatex = new DateTime(2024, 1, 31); 
 
 
-            if (this.startingDate.Text != string.Empty && this.endingDate.Text != string.Empty)
+            bool hasDates = false;
+            this.Invoke((MethodInvoker)delegate { hasDates = this.startingDate.Text != string.Empty && this.endingDate.Text != string.Empty; });
+            if (hasDates)
             {
-                startingDatex = ConvertToDateTime(this.startingDate);
-                endingDatex = ConvertToDateTime(this.endingDate);
+                this.Invoke((MethodInvoker)delegate
+                {
+                    startingDatex = ConvertToDateTime(this.startingDate);
+                    endingDatex = ConvertToDateTime(this.endingDate);
+                });
             }
             else
             {
@@ -136,7 +141,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             if (glEntries.Count == 0)
             {
-                MessageBox.Show("There is no data to fix.", "", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                this.Invoke((MethodInvoker)delegate { MessageBox.Show(this, "There is no data to fix.", "", MessageBoxButtons.OK, MessageBoxIcon.Information); });
                 backgroundWorker1.ReportProgress(0);
                 return; 
             }
@@ -178,18 +183,18 @@ namespace WindowsApplication_AP.Presentation_Layer
                         continue;
                     }
 
+                    bool keepGL = false;
                     foreach (APPayments apPayment in results)
                     {
                         List<APPaymentDetails> apPaymentDetails = this.apc.populateAPPaymentsDetailsByIdAPPayments(apPayment.id);
                         foreach(APPaymentDetails apPaymentDetail in apPaymentDetails)
                         {
                             APLedger apLedger = this.apc.populateAPLedger(apPaymentDetail.idAPLedger);
+                            delete = false;
                             if (apLedger != null)
                             {
                                 // Set for each detail row whose payables ledger exists. A detail
-                                // with no ledger row keeps the flag from the previous detail, and
-                                // at the start of the run the flag is false.
-                                delete = false;
+                                // with no ledger row leaves the flag false.
                                 if (apLedger.postedToGL)
                                 {
                                     delete = true; 
@@ -209,14 +214,15 @@ namespace WindowsApplication_AP.Presentation_Layer
                                 apPayment.idLedger = null; 
                                 this.apc.UpdateAPPayment(apPayment);
                             }
+                            keepGL |= delete;
                             backgroundWorker1.ReportProgress(count++);
                         }
                         backgroundWorker1.ReportProgress(count++);
                     }
 
-                    // Reads the flag left by the last detail processed. The GL entry and its check
-                    // register are removed only when that flag is false.
-                    if (delete == false)
+                    // Reads whether any detail processed had a posted payables ledger. The GL entry
+                    // and its check register are removed only when none did.
+                    if (keepGL == false)
                     {
                         this.apc.deleteGLLedger(glLedgerEntry.id);
                         this.apc.deleteMainCheckRegister(idMainCheckRegister);
@@ -244,7 +250,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             // Clicks made while a run is in progress are ignored, because RunWorkerAsync throws
             // when the worker is busy.
-            if (!backgroundWorker1.IsBusy)
+            if (!backgroundWorker1.IsBusy && this.VerifyFormEntries())
                 backgroundWorker1.RunWorkerAsync();
         }
 
@@ -303,6 +309,12 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         private void backgroundWorker1_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
         {
+            if (e.Error != null)
+            {
+                MessageBox.Show(e.Error.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                this.btnClose.Focus();
+                return;
+            }
             this.lblCompleted.Text = "Completed";
             this.btnClose.Focus(); 
         }
