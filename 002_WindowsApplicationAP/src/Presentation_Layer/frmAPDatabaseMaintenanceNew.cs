@@ -68,10 +68,10 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             // After sorting by id ascending, the first element holds the smallest id and the last
             // the largest, so the names are reversed relative to the values. An empty ledger list
-            // throws here before any log is written.
-            long maxIdAPLedger = apLedgers[0].id;
-            long minIdAPLedger = apLedgers[apLedgers.Count() - 1].id;
-            List<APLedgerDetails> apLedgerDetails = apc.PopulateAPLedgerDetails(maxIdAPLedger, minIdAPLedger);
+            // skips the detail query and yields no detail rows.
+            long maxIdAPLedger = apLedgers.Count > 0 ? apLedgers[0].id : 0;
+            long minIdAPLedger = apLedgers.Count > 0 ? apLedgers[apLedgers.Count() - 1].id : 0;
+            List<APLedgerDetails> apLedgerDetails = apLedgers.Count > 0 ? apc.PopulateAPLedgerDetails(maxIdAPLedger, minIdAPLedger) : new List<APLedgerDetails>();
             apLedgerDetails = apLedgerDetails.OrderBy(i => i.idAPLedger).ToList();
 
             // The bar range is 100 plus both row counts. The loop reports only one step per
@@ -158,6 +158,12 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         private void backgroundWorker1_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
         {
+            if (e.Error != null)
+            {
+                MessageBox.Show(this, e.Error.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error);
+                btnClose.Focus();
+                return;
+            }
             lblCompleted.Text = _global.Language.eHJNYN113(89126);
             btnClose.Focus();
         }
