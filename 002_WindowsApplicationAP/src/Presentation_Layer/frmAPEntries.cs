@@ -342,9 +342,9 @@ namespace WindowsApplication_AP.Presentation_Layer
             if (e.KeyChar == '\r')
             {
                 dateTo.Focus();
-                // The grid is reloaded only when the To date has text, since an empty date cannot
+                // The grid is reloaded only when both dates have text, since an empty date cannot
                 // be converted.
-                if (dateTo.Text != string.Empty)
+                if (dateFrom.Text != string.Empty && dateTo.Text != string.Empty)
                 {
                     populateAPGrd();
                 }
@@ -359,7 +359,8 @@ namespace WindowsApplication_AP.Presentation_Layer
             if (e.KeyChar == '\r')
             {
                 dateFrom.Focus();
-                populateAPGrd();
+                if (dateFrom.Text != string.Empty && dateTo.Text != string.Empty)
+                    populateAPGrd();
                 e.Handled = true;
             }
         }
@@ -379,8 +380,10 @@ namespace WindowsApplication_AP.Presentation_Layer
             APSetup apSetupObj = apc.populateAPSetup();
             
             apSetupObj.retainDisplayedPeriod = chkBoxRetainDisplay.Checked;
-            apSysInfoObj.startDate = convertToDateTime(dateFrom);
-            apSysInfoObj.endDate = convertToDateTime(dateTo);
+            if (dateFrom.Text != string.Empty)
+                apSysInfoObj.startDate = convertToDateTime(dateFrom);
+            if (dateTo.Text != string.Empty)
+                apSysInfoObj.endDate = convertToDateTime(dateTo);
 
             apc.UpdateAPSetup(apSetupObj);
             apc.updateAPSysInfo(apSysInfoObj);
