@@ -736,8 +736,8 @@ namespace WindowsApplication_AP.Presentation_Layer
                         {
                             List<APLedgerDetails> apLedgerCountDetails = apc.populateApLedgerDetails(apLedger.id);
 
-                            // The invoice was split over several GL accounts. Each split's full
-                            // amount becomes a debit line.
+                            // The invoice was split over several GL accounts. Each split's share
+                            // of the amount paid on this check becomes a debit line.
                             if (apLedgerCountDetails.Count > 1)
                             {
                                 totalIfMoreThanOneCOA = apLedgerCountDetails.Sum(i => i.amount);
@@ -764,7 +764,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
 
 
-                                    postInfo.amountPaid = apLedgerDetails.amount;
+                                    postInfo.amountPaid = Math.Round(apPaymentDetails.amtPaid * apLedgerDetails.amount / totalIfMoreThanOneCOA, 2);
 
                                     postInfo.debitAmount = postInfo.amountPaid;
 
@@ -813,7 +813,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
 
 
-                                postInfo.amountPaid = apLedgerCountDetails[0].amount;
+                                postInfo.amountPaid = apPaymentDetails.amtPaid;
 
                                 postInfo.debitAmount = postInfo.amountPaid;
 
@@ -937,7 +937,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
 
 
-                                postInfo.amountPaid = apLedgerDetails.amount;
+                                postInfo.amountPaid = Math.Round(foundApPaymentDetails[0].amtPaid * apLedgerDetails.amount / totalIfMoreThanOneCOA, 2);
 
                                 postInfo.debitAmount = postInfo.amountPaid;
 
@@ -1398,12 +1398,12 @@ namespace WindowsApplication_AP.Presentation_Layer
                 checkDate = null;
 
                 // A balance different from the original amount means some payment exists. Its
-                // check date is looked up only when the invoice has more than one payment detail.
+                // check date is taken from the first payment detail.
                 if (l.balance != l.originalAmount)
                 {
                     List<APPaymentDetails> apPaymentDetails = apc.populateAPPaymentsDetailsByIdAPLedger(l.id);
 
-                    if (apPaymentDetails.Count > 1)
+                    if (apPaymentDetails.Count > 0)
                     {
 
 
@@ -1450,8 +1450,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                     postInfo.debitAmount = postInfo.amountPaid;
 
                     // Posting by check date uses the check date found above when there is one, and
-                    // the invoice date otherwise (unpaid invoices, or those with a single
-                    // payment).
+                    // the invoice date otherwise (unpaid invoices).
                     if (postByCheckDate)
                     {
                         if (checkDate != null)
@@ -1828,7 +1827,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         /// <summary>
         /// GL header for an unpaid accrual invoice. The total is the sum of the debit lines passed
-        /// in, and the invoice date comes from `date`, which the accrual builder does not set.
+        /// in, and the invoice date comes from the first entry's invoiceDate.
         /// </summary>
         private Ledger CreateGLLedgerEntryNotPaidAccrual(List<APPostInfo> entries)
         {
@@ -1843,7 +1842,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             gLEntry.invoiceNumber = entries[0].invoiceNo;
 
-            gLEntry.invoiceDate = entries[0].date;
+            gLEntry.invoiceDate = entries[0].invoiceDate;
 
 
 
