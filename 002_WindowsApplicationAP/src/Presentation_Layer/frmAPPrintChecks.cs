@@ -151,8 +151,12 @@ namespace WindowsApplication_AP.Presentation_Layer
           vendorPayToOutput = vendorName + " (";
           if (a1 != string.Empty) vendorPayToOutput = vendorPayToOutput + a1 + ", ";
           if (a2 != string.Empty) vendorPayToOutput = vendorPayToOutput + a2 + ", ";
+          vendorPayToOutput = vendorPayToOutput + ci + ", " + st + " " + zp;
         }
-        vendorPayToOutput = vendorPayToOutput + ci + ", " + st + " " + zp;
+        else
+        {
+          vendorPayToOutput = vendorName;
+        }
       }
       else
       {
@@ -523,7 +527,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
     private APPrintCheck setInvoiceEntries(APPrintCheck checkEntry, APPaymentDetails details, int lineNum)
     {
-      string tmp = "{0,-12:d}{1,-16:C2}{2,-16:C2}{3,-16:C2}";
+      string tmp = "{0,-12:d}{1,-16:C2}{2,-16:C2}{3,-16:C2}{4,-16:C2}{5,-16:C2}";
       string line = string.Format(tmp, details.invoiceNumber, details.invoiceDate.Value.ToShortDateString(), details.description, details.amtDue.ToString("###,###,##0.00"), details.amtDiscount.ToString("###,###,##0.00"), details.amtPaid.ToString("###,###,##0.00"));
       // Only slots 1 to 14 exist, so any line number above 14 is dropped without error.
       if (lineNum == 1)
