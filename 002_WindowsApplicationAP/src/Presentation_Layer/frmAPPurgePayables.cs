@@ -78,6 +78,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             // payments they point to.
             foreach (Business_Layer.APLedger al in ledgerPaidList)
             {           
+               if (backgroundWorker1.CancellationPending) return;
                apc.DeleteAPLedgerDetailsByAPledgerID(al.id);
                backgroundWorker1.ReportProgress(progress++);
             }
@@ -107,6 +108,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             foreach (Business_Layer.APPaymentDetails pd in PaymentDetailsList)
             {
                 
+                if (backgroundWorker1.CancellationPending) return;
                 apc.deleteAPPaymentDetails(pd.id);
                 backgroundWorker1.ReportProgress(progress++);
             }
@@ -114,6 +116,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             
             foreach (long lng in paymentdetailsList)
             {
+                if (backgroundWorker1.CancellationPending) return;
                 apc.deleteAPPayments(lng);
                 backgroundWorker1.ReportProgress(progress++);
             }
@@ -121,6 +124,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             foreach (long lng in ledgerList)
             {
+                if (backgroundWorker1.CancellationPending) return;
                 apc.deleteAPLedger(lng);
                 backgroundWorker1.ReportProgress(progress++);
             }
@@ -181,6 +185,11 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         private void btnCancel_Click(object sender, EventArgs e)
         {
+            if (backgroundWorker1.IsBusy)
+            {
+                backgroundWorker1.CancelAsync();
+                return;
+            }
             this.Close();
         }
 
@@ -193,7 +202,15 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         private void backgroundWorker1_RunWorkerCompleted(object sender, System.ComponentModel.RunWorkerCompletedEventArgs e)
         {
-            this.lblCompleted.Text = "Completed ...".ToString();
+            if (e.Error != null)
+            {
+                this.lblCompleted.Text = "Failed ...";
+                MessageBox.Show(e.Error.Message, this.Text, MessageBoxButtons.OK, MessageBoxIcon.Error);
+            }
+            else if (e.Cancelled)
+                this.lblCompleted.Text = "Cancelled ...";
+            else
+                this.lblCompleted.Text = "Completed ...".ToString();
             btnCancel.Focus();
         
         }
@@ -201,6 +218,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         private void backgroundWorker1_DoWork(object sender, System.ComponentModel.DoWorkEventArgs e)
         {            
             PurgeHandler();
+            e.Cancel = backgroundWorker1.CancellationPending;
         }
 
         protected override void Dispose(bool disposing)
