@@ -279,6 +279,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 // A payment linked to this entry is unlinked when at least one invoice in its
                 // details still exists.
                 var apPayments = apc.PopulateAPPaymentsByIDLedgerEntries(ledgerUnpost.id);
+                int countBeforePayments = count;
                 foreach (var apPayment in apPayments)
                 {
                     var apPaymentDetails = apc.populateAPPaymentsDetailsByIdAPPayments(apPayment.id);
@@ -294,7 +295,9 @@ namespace WindowsApplication_AP.Presentation_Layer
                     }
                 }
 
-                apc.deleteGLLedger(ledgerUnpost.id); //THE AP ENTRIES SHOULD BE UNLINKED BEFORE THIS POINT
+                // A check's GL entry is removed once its payment is unlinked.
+                if (count > countBeforePayments)
+                    apc.deleteGLLedger(ledgerUnpost.id);
             }
 
             // DialogResult is set to OK only when something was counted. With nothing counted, the
