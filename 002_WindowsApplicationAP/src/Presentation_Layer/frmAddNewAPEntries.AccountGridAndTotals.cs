@@ -150,6 +150,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			}
 			else
 			{
+				cleanGridFromvendor();
 				ChartOfAccounts FoundCoa = null;
 				MainDepartments FoundDept = null;
 
@@ -163,10 +164,10 @@ namespace WindowsApplication_AP.Presentation_Layer
 						FoundCoa = coas.Find(delegate (ChartOfAccounts lookCOA) { return lookCOA.id == vendorDetail.chartOfAccountsId; });
 						if (FoundCoa != null)
 						{
-							// Row 1 already exists in the grid, so only later lines need a new
-							// row. Lines whose account is not in coas are skipped and do not use
+							// Rows already in the grid are reused, so a new row is added only past
+							// the last one. Lines whose account is not in coas are skipped and do not use
 							// up a row.
-							if(rowIndex > 1)
+							if(rowIndex >= grd.Rows.Count)
 								grd.Rows.Add();
 							grd[rowIndex, COLS.acctID] = (FoundCoa.accountNumber).ToString(); //main vendor  details lines has references to chart of accounts by key
 							grd[rowIndex, COLS.acctName] = (FoundCoa.accountName).ToString();
