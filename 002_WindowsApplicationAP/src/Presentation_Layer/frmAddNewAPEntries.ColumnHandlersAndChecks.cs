@@ -103,6 +103,9 @@ namespace WindowsApplication_AP.Presentation_Layer
                     // Declining clears the account combo and sends focus back to the name column
                     // so the row cannot move on with an unknown account.
                     cmbAccounts.Text = string.Empty;
+                    grd[grd.Row, 0] = string.Empty;
+                    grd[grd.Row, 1] = string.Empty;
+                    grd[grd.Row, 4] = string.Empty;
                     grd.Select(grd.Row, grd.Cols[0].Index);
                 }
             }
