@@ -442,7 +442,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                         vendor = vendors.Find((cAPVendor) => cAPVendor.vendorName == test);
                     }
                     else
-                        vendor = vendors.Find((cAPVendor) => cAPVendor.id == Convert.ToInt64(selectedValue));
+                        vendor = vendors.Find((cAPVendor) => cAPVendor.id == Convert.ToInt64(selectedValue) && cAPVendor.vendorName == test) ?? vendors.Find((cAPVendor) => cAPVendor.vendorName == test);
                 }
                 else
                 {
