@@ -520,11 +520,10 @@ namespace WindowsApplication_AP.Presentation_Layer
             List<APLedgerDetails> apLedgerDetailsTobeUpdated = apLedgerDetails.FindAll(apDetail => apDetail.id > 0);
             List<APLedgerDetails> apLedgerDetailsTobeSaved = apLedgerDetails.FindAll(apDetail => apDetail.id == 0);
 
-            if (apLedgerDetailsTobeUpdated.Count > 0)
+            if (apLedgerDetails_Exists.Count > 0)
             {
-                // Existing detail rows absent from the grid are deleted, matched by id. This runs
-                // only when at least one grid row already has an id; if every grid row is new, old
-                // rows are kept and the new ones are added beside them.
+                // Existing detail rows absent from the grid are deleted, matched by id, even when
+                // every grid row is new.
                 List<APLedgerDetails> apLedgerDetailsTobeDeleted = apLedgerDetails_Exists.Where(apD_ex => !(apLedgerDetails.Select(apD => apD.id).Contains(apD_ex.id))).ToList();
 
                 if (apLedgerDetailsTobeDeleted.Count > 0)
@@ -535,7 +534,8 @@ namespace WindowsApplication_AP.Presentation_Layer
                     }
                 }
                 
-                apc.UpdateAPLedgerDetails(apLedgerDetailsTobeUpdated);
+                if (apLedgerDetailsTobeUpdated.Count > 0)
+                    apc.UpdateAPLedgerDetails(apLedgerDetailsTobeUpdated);
             }
 
             if (apLedgerDetailsTobeSaved.Count > 0)
