@@ -278,9 +278,9 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             MainVendor v = null;
             APLedger apLedger = apc.populateAPLedger(idApLedger);
-            // The details are fetched with apLedger.id before the null check below, so a missing
-            // ledger fails here rather than being skipped.
-            List<APLedgerDetails> apLedgerDetails = apc.populateApLedgerDetails(apLedger.id);
+            // The details are fetched with apLedger.id only when the ledger exists, so a missing
+            // ledger is skipped by the null check below.
+            List<APLedgerDetails> apLedgerDetails = apLedger != null ? apc.populateApLedgerDetails(apLedger.id) : null;
             APSysInfo apSysInfo = apc.populateAPSysInfo();
             if (apLedger != null)
             {
