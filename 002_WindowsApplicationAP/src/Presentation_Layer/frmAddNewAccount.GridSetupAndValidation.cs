@@ -433,7 +433,7 @@ namespace WindowsApplication_AP.Presentation_Layer
           c => (c.accountNumber == accountNumber));
 
       GroupChartOfAccounts gcoa = gcoas.Find(
-          gc => (gc.headerAccount == accountNumber && gc.totalAccount == accountNumber));
+          gc => (gc.headerAccount == accountNumber || gc.totalAccount == accountNumber));
       // When editing an existing account (idAccount non-zero), a number that is already that
       // account's own is not counted as a duplicate.
       if (idAccount != 0)
@@ -499,7 +499,7 @@ namespace WindowsApplication_AP.Presentation_Layer
           c => (c.accountName == acctName));
 
       GroupChartOfAccounts gcoa = gcoas.Find(
-          gc => (gc.headerName == acctName && gc.totalName == acctName));
+          gc => (gc.headerName == acctName || gc.totalName == acctName));
 
       if (idAccount != 0)
       {
