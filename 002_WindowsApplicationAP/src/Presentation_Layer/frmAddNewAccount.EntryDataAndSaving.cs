@@ -87,7 +87,7 @@ namespace WindowsApplication_AP.Presentation_Layer
           break;
         }
       }
-      return gcoas[i].id;
+      return i < gcoas.Count ? gcoas[i].id : 0;
     }
 
     [MethodImpl(MethodImplOptions.NoInlining)]
@@ -298,6 +298,12 @@ namespace WindowsApplication_AP.Presentation_Layer
       float accountNumber = float.Parse(txtAccountID.Text);
 
       GroupChartOfAccounts gcoa = getGroupAccountBelongsTo(accountNumber);
+      if (gcoa == null)
+      {
+        cmbTypeSelectedIndex(0);
+        txtAccountID.Select();
+        return;
+      }
       totalAccount = gcoa.totalAccount;
 
       panelSubheader.Visible = true;
