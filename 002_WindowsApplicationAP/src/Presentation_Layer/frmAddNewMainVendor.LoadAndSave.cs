@@ -122,10 +122,9 @@ namespace WindowsApplication_AP.Presentation_Layer
 
                         grdCredit[rowCredit, "Account"] = coa.accountNumber.ToString();
                         grdCredit[rowCredit, "Descriptions"] = coa.accountName.ToString();
-                        // Credit amounts use a different pattern from debits. The space in "###
-                        // ###.00" is a literal space, not a group separator, so 1234.5 shows as "1
-                        // 234.50".
-                        grdCredit[rowCredit, "Amount"] = vendorDetail.amount.ToString("### ###.00");
+                        // Credit amounts use the same pattern as debits, so GetDataFromGrid can
+                        // parse them back.
+                        grdCredit[rowCredit, "Amount"] = vendorDetail.amount.ToString("0,0.00");
 
                         if (depts.Count != 0)
                         {
