@@ -476,7 +476,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         [MethodImpl(MethodImplOptions.NoInlining)]
         string FormatValidInput(string inputStr)
         {
-            if (inputStr.Contains("+"))
+            if (inputStr.Contains("+") && inputStr.IndexOfAny(new char[] { '(', ')' }) >= 0)
                 inputStr = "0" + inputStr.Split(new char[] { '(', ')' })[1];
             else if (inputStr.Contains("="))
                 inputStr = inputStr.Replace("=", "");
@@ -487,7 +487,8 @@ namespace WindowsApplication_AP.Presentation_Layer
         string ParseForValidInput(string inputStr)
         {
             decimal value = 0;
-            decimal.TryParse(inputStr, out value);
+            if (!decimal.TryParse(inputStr, out value))
+                return string.Empty;
             return value.ToString();
         }
 
