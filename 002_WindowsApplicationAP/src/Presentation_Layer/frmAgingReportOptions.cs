@@ -90,6 +90,8 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             AgingReportOptions filter = new AgingReportOptions();
 
+            if (this.asOfDate.Text == string.Empty)
+                return vendors;
             filter.asOfDate = Convert.ToDateTime(this.asOfDate.Text);
             List<AgingRpt> agingList = apc.readAgingEntries(filter);
             // Grouping by name keeps only the first row per vendor name. Two rows with the same
@@ -262,6 +264,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// </summary>
         bool verifyForm()
         {
+            int n;
             if (asOfDate.Text == string.Empty)
             {
                 MessageBox.Show("You Must Enter Aging As Of Date.", "AP SYSTEM", MessageBoxButtons.OK, MessageBoxIcon.Error);
@@ -284,6 +287,12 @@ namespace WindowsApplication_AP.Presentation_Layer
             {
                 MessageBox.Show("You Must Enter A Third Aging Interval.", "AP SYSTEM", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 txtAgingInterval3.Focus();
+                return false;
+            }
+            else if (!int.TryParse(txtAgingInterval1.Text, out n) || !int.TryParse(txtAgingInterval2.Text, out n) || !int.TryParse(txtAgingInterval3.Text, out n))
+            {
+                MessageBox.Show("Aging Intervals Must Be Whole Numbers.", "AP SYSTEM", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                txtAgingInterval1.Focus();
                 return false;
             }
             else if (!(int.Parse(txtAgingInterval1.Text) < int.Parse(txtAgingInterval2.Text)))
