@@ -415,6 +415,9 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             for (int i = 1; i <= grdRangeAccounts.Rows.Count - 1; i++)
             {
+                int wholeNumber;
+                if (!int.TryParse(grdRangeAccounts[i, "headerAccount"].ToString(), out wholeNumber))
+                    return i;
                 if (i > 1)
                 {
                     // This requires each start to be greater than the one before it. For example,
