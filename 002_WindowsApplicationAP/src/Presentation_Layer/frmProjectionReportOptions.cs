@@ -98,6 +98,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			AgingReportOptions ro = new AgingReportOptions();
 			// The vendor list is taken from entries as of the date currently in the box, so it
 			// reflects the date at the moment the box is checked, not when OK is pressed.
+			if (asOfDate.Text == string.Empty) { return vendors; }
 			ro.asOfDate = Convert.ToDateTime(asOfDate.Text);
 			List<AgingRpt> rows = apc.readProjectionEntries(ro);
 			// One row per distinct vendor name: the first projected entry for each name supplies
@@ -193,9 +194,15 @@ namespace WindowsApplication_AP.Presentation_Layer
 				txtProjectionInterval3.Focus();
 				return false;
 			}
-			// Checked only after all three boxes are non-empty; int.Parse still throws on
-			// non-numeric text, and the checks are made one pair at a time, so values like 30, 60,
-			// 90 pass while 30, 30, 90 stops here.
+			int n;
+			if (!int.TryParse(txtProjectionInterval1.Text, out n) || !int.TryParse(txtProjectionInterval2.Text, out n) || !int.TryParse(txtProjectionInterval3.Text, out n))
+			{
+				MessageBox.Show("Intervals must be whole numbers", "Invalid Data", MessageBoxButtons.OK, MessageBoxIcon.Error);
+				txtProjectionInterval1.Focus();
+				return false;
+			}
+			// Checked only after all three boxes hold whole numbers, and the checks are made one
+			// pair at a time, so values like 30, 60, 90 pass while 30, 30, 90 stops here.
 			if (int.Parse(txtProjectionInterval1.Text) >= int.Parse(txtProjectionInterval2.Text))
 			{
 				MessageBox.Show("Interval #1 must have a value smaller than interval #2", "Invalid Data", MessageBoxButtons.OK, MessageBoxIcon.Error);
