@@ -540,10 +540,10 @@ namespace WindowsApplication_AP.Presentation_Layer
             {
                 // The financial year starts in the month after the year-end month. For example, a
                 // year end of 6 gives a start month of 7, and an end date in March then starts the
-                // year on July 1 of the previous year. A stored value of 12 gives 13, which
-                // GetStartOfFinancialYear rejects with ArgumentException.
+                // year on July 1 of the previous year. A stored value of 12 wraps round to a start
+                // month of 1.
                 retainedYear = int.Parse(glSetUp.businessYearEnd);
-                startDate = GetStartOfFinancialYear(options.endDate.Value, retainedYear + 1);
+                startDate = GetStartOfFinancialYear(options.endDate.Value, retainedYear % 12 + 1);
                 options.startDate = startDate;
             }
             
@@ -635,7 +635,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             else
             {
                 retainedYear = int.Parse(glSetUp.businessYearEnd);
-                startDate = GetStartOfFinancialYear(options.endDate.Value, retainedYear + 1);
+                startDate = GetStartOfFinancialYear(options.endDate.Value, retainedYear % 12 + 1);
                 // Written back into options so the GL query and the opening-balance lookup both
                 // use the computed start.
                 options.startDate = startDate;
@@ -869,7 +869,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 entry = new WindowsApplication_AP.Business_Layer.ReportCOATable();
                 entry.accountName = gcoa.headerName;
                 entry.accountNumber = gcoa.headerAccount;
-                entry.accountNumberStr = gcoa.headerAccount.ToString("c");
+                entry.accountNumberStr = gcoa.headerAccount.ToString();
                 entry.accountTotalStr = entry.accountTotal.ToString("c");
                 // The counter restarts for the total rows, so each total gets the same Active or
                 // Inactive mark as its header.
@@ -895,7 +895,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 entry = new WindowsApplication_AP.Business_Layer.ReportCOATable();
                 entry.accountName = gcoa.totalName;
                 entry.accountNumber = gcoa.totalAccount;
-                entry.accountNumberStr = gcoa.totalAccount.ToString("c");
+                entry.accountNumberStr = gcoa.totalAccount.ToString();
                 entry.accountTotalStr = entry.accountTotal.ToString("c");
                 if (i >= 0 && i < 12)
                     entry.accountType = "Active";
