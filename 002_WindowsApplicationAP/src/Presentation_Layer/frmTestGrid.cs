@@ -102,8 +102,8 @@ namespace WindowsApplication_AP.Presentation_Layer
         }
 
         /// <summary>
-        /// The account combo shows numbers with names beside them; this combo shows numbers only,
-        /// with the name hidden.
+        /// The account combo shows numbers with names beside them; this combo shows names only,
+        /// with the number hidden.
         /// </summary>
         private void initCmbDescriptions()
         {
@@ -112,15 +112,15 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             //hide unnecessary columns
             cmbDescription.Splits[0].DisplayColumns["id"].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns["accountName"].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns["accountNumber"].Visible = false;
 
             //set column appearance
-            cmbDescription.Splits[0].DisplayColumns["accountNumber"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
-            cmbDescription.Splits[0].DisplayColumns["accountNumber"].AutoSize();
+            cmbDescription.Splits[0].DisplayColumns["accountName"].Style.HorizontalAlignment = C1.Win.C1List.AlignHorzEnum.Justify;
+            cmbDescription.Splits[0].DisplayColumns["accountName"].AutoSize();
 
             //designates value member and display member
             cmbDescription.ValueMember = "id";
-            cmbDescription.DisplayMember = "accountNumber";
+            cmbDescription.DisplayMember = "accountName";
 
             //config row appearance
             cmbDescription.ColumnHeaders = false;
