@@ -45,14 +45,20 @@ namespace WindowsApplication_AP.Presentation_Layer
         }
         private void initCmbVendorName()
         {
+            if (startDate.Text == string.Empty || endDate.Text == string.Empty)
+            {
+                return;
+            }
             allVendors = vendorHandler();
             // Sorting happens after de-duplication, so the list is alphabetical and the first item
             // is the lowest name.
             allVendors = allVendors.OrderBy(i => i.vendorName).ToList();
-            // With no vendors in the range, the combo is not rebound, but allVendors is now empty,
+            // With no vendors in the range, the combo is cleared and allVendors is now empty,
             // so verifyFormEntries shows "No vendor found" when the combo text is empty.
             if (allVendors.Count == 0)
             {
+                cmbVendorName.DataSource = null;
+                cmbVendorName.Text = string.Empty;
                 return;
             }
             cmbVendorName.DataSource = allVendors;
