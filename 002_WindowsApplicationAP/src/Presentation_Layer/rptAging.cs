@@ -298,7 +298,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 entrySegment.Add(vendorEntry);
 
                 // Extract all entries for this vendor
-                List<AgingRpt> res2 = results.FindAll(i => i.vendorName == vendor.vendorName);
+                List<AgingRpt> res2 = results.FindAll(i => i.vendorId == vendor.vendorId);
 
                 // First interval
                 data2 = firstInterval(res2, interval1, aod);
@@ -438,7 +438,7 @@ namespace WindowsApplication_AP.Presentation_Layer
                 entrySegment.Add(vendorEntry);
 
                 // Extract all entries for this vendor
-                List<AgingRpt> res2 = results.FindAll(i => i.vendorName == vendor.vendorName);
+                List<AgingRpt> res2 = results.FindAll(i => i.vendorId == vendor.vendorId);
 
                 // First interval
                 data2 = firstInterval(res2, interval1, aod);
