@@ -81,11 +81,10 @@ namespace WindowsApplication_AP.Presentation_Layer {
 
             System.Collections.Generic.List<WindowsApplication_AP.Business_Layer.PostedToGL> postedToGLTransactions = apc.readPostedToGLFromAPPayments(options);
 
-            // Keeps the first row of each idAPPayments group, giving one anchor per payment. The
-            // lines themselves are then gathered by idLedger, so two payments that share an
-            // idLedger each list the full set of lines and the totals count them twice.
+            // Keeps the first row of each idLedger group, giving one anchor per ledger entry. The
+            // lines themselves are then gathered by idLedger, so each ledger's lines are listed once.
             System.Collections.Generic.List<WindowsApplication_AP.Business_Layer.PostedToGL> apPayments = (from payments in postedToGLTransactions
-                                                                                                           group payments by payments.idAPPayments into pymt
+                                                                                                           group payments by payments.idLedger into pymt
                                                                                                            select pymt.First()).ToList();
 
             foreach (WindowsApplication_AP.Business_Layer.PostedToGL apPayment in apPayments) {
@@ -190,10 +189,10 @@ namespace WindowsApplication_AP.Presentation_Layer {
 
             System.Collections.Generic.List<WindowsApplication_AP.Business_Layer.PostedToGL> postedToGLTransactions = this.apc.readPostedToGLFromAPLedger(options);
 
-            // Groups the rows by idAPLedger and keeps one anchor per payable. The lines for each
+            // Groups the rows by idLedger and keeps one anchor per ledger entry. The lines for each
             // anchor are then matched by idLedger, as in the cash-basis build.
             System.Collections.Generic.List<WindowsApplication_AP.Business_Layer.PostedToGL> apLedgers = (from payments in postedToGLTransactions
-                                                                                                          group payments by payments.idAPLedger into pymt
+                                                                                                          group payments by payments.idLedger into pymt
                                                                                                           select pymt.First()).ToList();
 
             foreach (WindowsApplication_AP.Business_Layer.PostedToGL apLedger in apLedgers) {
@@ -238,12 +237,12 @@ namespace WindowsApplication_AP.Presentation_Layer {
             reportData.AddRange(tempData);
             tempData.Clear();
 
-            // The payment section is built the same way as the cash basis, grouped by idAPPayments
+            // The payment section is built the same way as the cash basis, grouped by idLedger
             // with lines matched by idLedger.
             System.Collections.Generic.List<WindowsApplication_AP.Business_Layer.PostedToGL> apPayments = apc.readPostedToGLFromAPPayments(options);
 
             System.Collections.Generic.List<WindowsApplication_AP.Business_Layer.PostedToGL> apPaymentTransactions = (from payments in apPayments
-                                                                                                                       group payments by payments.idAPPayments into pymt
+                                                                                                                       group payments by payments.idLedger into pymt
                                                                                                                        select pymt.First()).ToList();
 
             foreach (WindowsApplication_AP.Business_Layer.PostedToGL apPayment in apPaymentTransactions) {
