@@ -159,7 +159,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
                 row = new VendorHistoryRpt();
                 row.checkNo = "Remaining: ";
-                row.amountPaidStr = amtStr;
+                row.amountPaidStr = invoice.invoiceBalance.ToString("n2");
                 row.apLedgerPostedToGL = string.Empty;
                 row.apPaymentPostedToGL = string.Empty;
                 rows.Add(row);
