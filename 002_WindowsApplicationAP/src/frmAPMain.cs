@@ -417,7 +417,7 @@ namespace WindowsApplication_AP
 
             APSetup equip = new APSetup();
             equip = apc.populateAPSetup();
-            if (equip.idCoa != 0) accountsPayableExists = true;
+            if (equip.idCoa.HasValue && equip.idCoa.Value != 0) accountsPayableExists = true;
             if (equip.cashTransaction || equip.accrualTransaction) postingTypeExists = true;
         }
 
