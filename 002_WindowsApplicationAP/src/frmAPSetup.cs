@@ -339,7 +339,8 @@ namespace WindowsApplication_AP
             {
                 // A non-numeric or unknown number fails here. The account number is compared as a
                 // float, so the text must parse to the same value that is stored.
-                ChartOfAccounts newcoa = coas.Find(i => i.accountNumber == float.Parse(cmbAcctNum.Text));
+                float acctNum;
+                ChartOfAccounts newcoa = float.TryParse(cmbAcctNum.Text, out acctNum) ? coas.Find(i => i.accountNumber == acctNum) : null;
                 if (newcoa == null)
                 {
                     MessageBox.Show("Selected APT account doese not exist", "Ralvatix Accounting System", MessageBoxButtons.OK, MessageBoxIcon.Error);
