@@ -185,7 +185,7 @@ namespace WindowsApplication_GL.Business_Layer
                     return false;
                 }
             }
-            else if (glPeriod == "Fiscal")
+            else if (glPeriod == "Fiscal Year")
             {
                 if (userDateTime.Year > gl.date.Value.Year)
                 {
