@@ -20,10 +20,9 @@ namespace WindowsApplication_GL.Business_Layer
 
                 if (idDept == null)
                 {
-                    // Without a department filter this takes the first matching row whatever its
-                    // department, so with per-department rows the result depends on which row the
-                    // database returns first.
-                    GL_Master myGL_MasterYearEnd = dbMyDB.GL_Master.Where(p => p.BeginningYear == year && p.IdChartOfAccounts == idCOA).FirstOrDefault();
+                    // Without a department this takes only the row stored with no department, so
+                    // per-department rows for the same account and year are not matched.
+                    GL_Master myGL_MasterYearEnd = dbMyDB.GL_Master.Where(p => p.BeginningYear == year && p.IdChartOfAccounts == idCOA && p.IdDepartment == null).FirstOrDefault();
                     if (myGL_MasterYearEnd != null)
                     {
                         // The cast throws if OpeningBalance is null; the catch then shows the
