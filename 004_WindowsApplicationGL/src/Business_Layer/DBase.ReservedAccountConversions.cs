@@ -113,6 +113,13 @@ namespace WindowsApplication_GL.Business_Layer
                     reservedAcctCOAList.Add(chartAcct);
 
                     chartAcct = new ChartOfAccountsTable();
+                    chartAcct.accountNumber = reservedAcctPR.LocalExpense;
+                    chartAcct.accountName = "Local Expense";
+                    chartAcct.idGroup = (long)9;
+                    chartAcct.accountActive = true;
+                    reservedAcctCOAList.Add(chartAcct);
+
+                    chartAcct = new ChartOfAccountsTable();
                     chartAcct.accountNumber = reservedAcctPR.LocalPayable;
                     chartAcct.accountName = "Local W/H tax Payable";
                     chartAcct.idGroup = (long)4;
@@ -122,6 +129,13 @@ namespace WindowsApplication_GL.Business_Layer
                     chartAcct = new ChartOfAccountsTable();
                     chartAcct.accountNumber = reservedAcctPR.PayrollExpense;
                     chartAcct.accountName = "Payroll Expense";
+                    chartAcct.idGroup = (long)9;
+                    chartAcct.accountActive = true;
+                    reservedAcctCOAList.Add(chartAcct);
+
+                    chartAcct = new ChartOfAccountsTable();
+                    chartAcct.accountNumber = reservedAcctPR.StateOtherExpense;
+                    chartAcct.accountName = "State Other Expense";
                     chartAcct.idGroup = (long)9;
                     chartAcct.accountActive = true;
                     reservedAcctCOAList.Add(chartAcct);
