@@ -47,7 +47,7 @@ namespace WindowsApplication_GL.Business_Layer
 
                     newEntry.id = gl_chartofaccounts.Id;
                     newEntry.idGroup = (long)gl_chartofaccounts.IdGroup;
-                    if (!newEntry.accountActive)
+                    if (gl_chartofaccounts.AccountActive != null)
                         newEntry.accountActive = (bool)gl_chartofaccounts.AccountActive;
                     newEntry.accountName = gl_chartofaccounts.AccountName;
                     // The stored account number is a double and is narrowed to float. Small
@@ -261,14 +261,18 @@ namespace WindowsApplication_GL.Business_Layer
 
                 if (advancedQuery != null)
                 {
-                    coaList.accountActive = (bool)advancedQuery.AccountActive;
-                    coaList.accountCashFlow = (short)advancedQuery.AccountCashFlow;
-                    coaList.accountConsolidateThru = (float)(double)advancedQuery.AccountConsolidateThru;
+                    if (advancedQuery.AccountActive != null)
+                        coaList.accountActive = (bool)advancedQuery.AccountActive;
+                    if (advancedQuery.AccountCashFlow != null)
+                        coaList.accountCashFlow = (short)advancedQuery.AccountCashFlow;
+                    if (advancedQuery.AccountConsolidateThru != null)
+                        coaList.accountConsolidateThru = (float)(double)advancedQuery.AccountConsolidateThru;
                     coaList.accountName = advancedQuery.AccountName;
                     coaList.accountNumber = (Single)advancedQuery.AccountNumber;
                     coaList.idGroup = (long)advancedQuery.IdGroup;
                     coaList.id = advancedQuery.Id;
-                    coaList.accountType = (Int32)advancedQuery.AccountType;
+                    if (advancedQuery.AccountType != null)
+                        coaList.accountType = (Int32)advancedQuery.AccountType;
                     // The match returns here, and the finally block still closes the connection
                     // before the value leaves the method.
                     return coaList;
