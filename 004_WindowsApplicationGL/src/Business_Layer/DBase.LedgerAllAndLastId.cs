@@ -52,9 +52,9 @@ namespace WindowsApplication_GL.Business_Layer
           lTable = new LedgerTable();
 
           lTable.checkNumber = itemGL.CheckNumber;
-          // A null TotalAmount throws here, which ends the loop through the catch, so later rows
-          // are dropped.
-          lTable.totalAmount = itemGL.TotalAmount.Value;
+          // A null TotalAmount leaves the LedgerTable field at its default value.
+          if (itemGL.TotalAmount.HasValue)
+            lTable.totalAmount = itemGL.TotalAmount.Value;
           lTable.vendorItemDesc = itemGL.VendorItemDesc;
           lTable.additionalEntryDesc = itemGL.AdditionalEntryDesc;
           lTable.id = itemGL.Id;
