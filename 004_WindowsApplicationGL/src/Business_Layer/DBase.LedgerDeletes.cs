@@ -85,7 +85,7 @@ namespace WindowsApplication_GL.Business_Layer
 
         }
 
-        private void deleteLedgerDetails(List<long> idLedgers)
+        private bool deleteLedgerDetails(List<long> idLedgers)
         {
             SqlCeConnection myConnection = null;
             try
@@ -107,8 +107,9 @@ namespace WindowsApplication_GL.Business_Layer
             catch (Exception ex)
             {
                 MessageBox.Show(ex.Message, "توجد مشكلة عند حذف القيود");
+                return false;
             }
-
+            return true;
         }
 
         private void deleteLedger(List<long> idLedgers)
@@ -240,9 +241,11 @@ namespace WindowsApplication_GL.Business_Layer
             {
                 // The order matters. First go the detail lines that hold idLedger, then the ledger
                 // rows they point at, and last the check registers the ledger rows referred to.
-                deleteLedgerDetails(idLedgers);
-                deleteLedger(idLedgers);
-                deleteMainCheckRegister(idCheckRegisters);
+                if (deleteLedgerDetails(idLedgers))
+                {
+                    deleteLedger(idLedgers);
+                    deleteMainCheckRegister(idCheckRegisters);
+                }
             }
         }
 
