@@ -236,9 +236,9 @@ namespace WindowsApplication_GL.Business_Layer
                     SignatureImage = imageAsByteArray
                 };
 
-                // The insert is only queued here. It reaches the database when SubmitChanges runs
-                // in the finally block.
+                // The insert is queued here and reaches the database when SubmitChanges runs.
                 dbMyDB.Main_Signature.InsertOnSubmit(signature);
+                dbMyDB.SubmitChanges();
                 
             }
             catch (Exception e)
@@ -248,8 +248,8 @@ namespace WindowsApplication_GL.Business_Layer
             finally
             {
                 // This runs whether or not the try block failed.
-                dbMyDB.SubmitChanges();
-                dbMyDB.Connection.Close();
+                if (dbMyDB != null)
+                    dbMyDB.Connection.Close();
             }
 
 
