@@ -44,7 +44,7 @@ namespace WindowsApplication_GL.Business_Layer
             }
             finally
             {
-                businessDB.Connection.Close();
+                if (businessDB != null) businessDB.Connection.Close();
             }
             return null;
         }
