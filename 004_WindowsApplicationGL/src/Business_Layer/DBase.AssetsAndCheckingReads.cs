@@ -24,12 +24,12 @@ namespace WindowsApplication_GL.Business_Layer
                 dbMyDB = new MyDatabaseContext(strConnString);
                 dbMyDB.Connection.Open();
 
-                // Null department, contra and expense accounts come back as 0, so callers cannot
+                // Null contra and expense accounts come back as 0, so callers cannot
                 // tell a missing value from a stored 0. MonthlyDepreciation is cast without a null
                 // check, so a row with no value there raises an error that the catch below
                 // reports.
                 list = (from t in dbMyDB.GL_Assets
-                        where t.DepartmentID != 0 || t.DepartmentID != null
+                        where t.DepartmentID != 0 && t.DepartmentID != null
                         orderby t.PurchaseDate
                         select new GLAssetsTable
                         {
