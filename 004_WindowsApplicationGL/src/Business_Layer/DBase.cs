@@ -57,8 +57,9 @@ namespace WindowsApplication_GL.Business_Layer
 			finally
 			{
 				// If the context constructor throws, dbMyDB still holds the previous call's
-				// context (or null on first use), and this Close runs against that.
-				dbMyDB.Connection.Close();
+				// context (or null on first use), and this Close runs against that when it is not null.
+				if (dbMyDB != null)
+					dbMyDB.Connection.Close();
 			}
 			return true;
 		}
