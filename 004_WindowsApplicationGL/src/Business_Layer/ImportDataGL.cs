@@ -330,6 +330,8 @@ namespace WindowsApplication_GL.Business_Layer
         private void setupImportHandler()
         {
             GLSetupTable glSetupEntry = readGLSetup();
+            if (glSetupEntry == null)
+                return;
 
             if (!glc.glSetupEmpty())
                 glc.deleteGLSetupEntry();
@@ -363,9 +365,10 @@ namespace WindowsApplication_GL.Business_Layer
             {   MainCheckingAccountsTable mainTemp = mainCheckingAccounts.Find(i => i.oldAccountID == oldcaEntry.AccountID);
                 if (mainTemp != null)
                 {
-                    if (oldcaEntry.GLAccountID != string.Empty)
+                    float glAcctNum;
+                    if (oldcaEntry.GLAccountID != string.Empty && float.TryParse(oldcaEntry.GLAccountID, out glAcctNum))
                     {   
-                        mainTemp.idChartOfAccounts = getIdCoa(float.Parse(oldcaEntry.GLAccountID));
+                        mainTemp.idChartOfAccounts = getIdCoa(glAcctNum);
                         if (mainTemp.idChartOfAccounts != 0)
                             glc.updateMainCheckingAccounts(mainTemp.id, mainTemp.idChartOfAccounts);
                     }
@@ -740,6 +743,8 @@ namespace WindowsApplication_GL.Business_Layer
             catch (OleDbException ex)
             {
                 MessageBox.Show(ex.Message, "Technical Error");
+                msConnectGL.Close();
+                return null;
             }
             return glSetupItem;
         }
@@ -873,9 +878,8 @@ namespace WindowsApplication_GL.Business_Layer
                         glAsset.assetName = temp;
                     else
                     {
-                        // glAsset.assetID is null here if the asset id was also blank, and calling
-                        // ToString on it throws.
-                        errors.Add("Notice: Fixed Asset " + glAsset.assetID.ToString() + " was not imported because the name data is missing. Please double-check if you are missing the Fixed Asset in the new Fixed Assets table.\n");
+                        // glAsset.assetID is null here if the asset id was also blank.
+                        errors.Add("Notice: Fixed Asset " + glAsset.assetID + " was not imported because the name data is missing. Please double-check if you are missing the Fixed Asset in the new Fixed Assets table.\n");
                         errors_found = true;
                     }
                     temp = dr["DatePurchased"].ToString();
@@ -895,7 +899,7 @@ namespace WindowsApplication_GL.Business_Layer
                             glAsset.contraAccount = tempId;
                         else
                         {
-                            errors.Add("Notice: Fixed Asset " + glAsset.assetID.ToString() + " was not imported because the Contra Account ID does not exist in the Chart of Accounts table: " + temp + ".\n");
+                            errors.Add("Notice: Fixed Asset " + glAsset.assetID + " was not imported because the Contra Account ID does not exist in the Chart of Accounts table: " + temp + ".\n");
                             errors_found = true;
                         }
                     }
@@ -907,7 +911,7 @@ namespace WindowsApplication_GL.Business_Layer
                             glAsset.expenseAccount = tempId;
                         else
                         {
-                            errors.Add("Notice: Fixed Asset " + glAsset.assetID.ToString() + " was not imported because the Expense Account ID does not exist in the Chart of Accounts table: " + temp + ".\n");
+                            errors.Add("Notice: Fixed Asset " + glAsset.assetID + " was not imported because the Expense Account ID does not exist in the Chart of Accounts table: " + temp + ".\n");
                             errors_found = true;
                         }
                     }
@@ -933,13 +937,13 @@ namespace WindowsApplication_GL.Business_Layer
                             glAsset.lastPosted = System.Convert.ToDateTime(temp);
                         else
                         {
-                            errors.Add("Notice: the Date Last Posted for Fixed Asset " + glAsset.assetID.ToString() + " was not imported because it is a wrong formatted date: " + temp + ".\n");
+                            errors.Add("Notice: the Date Last Posted for Fixed Asset " + glAsset.assetID + " was not imported because it is a wrong formatted date: " + temp + ".\n");
                             errors_found = true;
                         }
                     }
                     else
                     {
-                        errors.Add("Notice: the Date Last Posted for Fixed Asset " + glAsset.assetID.ToString() + " was not imported because it is a blank date .\n");
+                        errors.Add("Notice: the Date Last Posted for Fixed Asset " + glAsset.assetID + " was not imported because it is a blank date .\n");
                         errors_found = true;
                     }
 
@@ -956,7 +960,7 @@ namespace WindowsApplication_GL.Business_Layer
                             else
                             {
                                 errors_found = true;
-                                errors.Add("Notice: Fixed Asset " + glAsset.assetID.ToString() + " was not imported because the Department ID does not match with the Department table: " + temp + ".\n");
+                                errors.Add("Notice: Fixed Asset " + glAsset.assetID + " was not imported because the Department ID does not match with the Department table: " + temp + ".\n");
                             }
                         }
                     }
@@ -973,6 +977,10 @@ namespace WindowsApplication_GL.Business_Layer
             catch (OleDbException ex)
             {
                 MessageBox.Show(ex.Message, "Technical Error");
+            }
+            finally
+            {
+                msConnectGL.Close();
             }
             return glAssets;
         }
