@@ -46,9 +46,9 @@ namespace WindowsApplication_GL.Business_Layer
             // silently.
             if (Directory.Exists(VeltaTec.dataPath))
             {
-                // new StreamWriter(path) truncates the file, so each maintenance run replaces the
-                // whole log, including earlier error reports for this company.
-                StreamWriter stmrError = new StreamWriter(fileName);
+                // new StreamWriter(path, true) appends to the file, so each maintenance run keeps
+                // the whole log, including earlier error reports for this company.
+                StreamWriter stmrError = new StreamWriter(fileName, true);
 
                 stmrError.WriteLine(LogHeaderDatabaseMainteance());
 
