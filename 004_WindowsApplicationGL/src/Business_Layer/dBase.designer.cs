@@ -252,7 +252,7 @@ namespace WindowsApplication_GL.Business_Layer
                 asset1.MonthlyDepreciation = glAssetsTable.monthlyDepreciation;
                 asset1.NumberOfMonth = glAssetsTable.numberOfMonth;
                 asset1.ResidualValue = glAssetsTable.residualValue;
-                asset1.LastPosted = (DateTime)glAssetsTable.lastPosted;
+                if (glAssetsTable.lastPosted != null) asset1.LastPosted = (DateTime)glAssetsTable.lastPosted;
                 asset1.PurchaseDate = glAssetsTable.purchaseDate;
                 asset1.SaleDate = glAssetsTable.saleDate;
                 dbMyDB.GL_Assets.InsertOnSubmit(asset1);
