@@ -302,8 +302,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// <summary>
         /// Resolves the vendor from the typed or selected name. Trailing spaces are ignored for the
         /// match. When SelectedValue is null, the id remembered in selectedValue from an earlier
-        /// selection takes priority over a name lookup. This lets a duplicate name resolve to the
-        /// vendor chosen before.
+        /// selection takes priority over a name lookup if that vendor has the typed name. This lets a
+        /// duplicate name resolve to the vendor chosen before.
         /// </summary>
         private void cmbVendorNameHandler()
         {
@@ -328,7 +328,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                         
                     }
                     else
-                        vendor = vendors.Find(delegate(MainVendorTable tbl) { return tbl.id.ToString() == selectedValue; });
+                    {
+                        vendor = vendors.Find(delegate(MainVendorTable tbl) { return tbl.id.ToString() == selectedValue && tbl.vendorName == test; });
+                        if (vendor == null) vendor = vendors.Find(delegate(MainVendorTable tbl) { return tbl.vendorName == test; });
+                    }
                 }
                 else
                 {
