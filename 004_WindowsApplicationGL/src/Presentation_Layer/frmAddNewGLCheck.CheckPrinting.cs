@@ -76,10 +76,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             sumTotalInGrid = 0;
             decimal total = decimal.Parse(txtDebitTotalAmount.Text);
             sumTotalInGrid = addTotalAmount(grdDebit);
+            bool totalDiffers = sumTotalInGrid != total;
             total = sumTotalInGrid;
             txtDebitTotalAmount.Text = sumTotalInGrid.ToString();
 
-            if (sumTotalInGrid != total)
+            if (totalDiffers)
             {
                 MessageBox.Show(differentTotal, differentTotalCaption, MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 return true;
