@@ -479,10 +479,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             LedgerDetailsTable ledgerDetailTable = null;
             System.String val = System.String.Empty;
 
-            // The upper bound is strict, so the grid's final row is never read into detail lines.
-            // addTotalAmount does include that row. A debit placed only in the last row would
-            // therefore count toward the total but get no detail line.
-            for (int i = 1; i < (grd.Rows.Count - 1); i++)
+            // The loop runs through the last row inclusive, as addTotalAmount does, so a debit in
+            // the grid's final row gets a detail line like any other row.
+            for (int i = 1; i <= (grd.Rows.Count - 1); i++)
             {
                 ledgerDetailTable = new LedgerDetailsTable();
                 if ((grd[i, "HiddenId"] != null))
