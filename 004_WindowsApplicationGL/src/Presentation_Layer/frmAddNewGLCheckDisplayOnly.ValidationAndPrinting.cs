@@ -507,7 +507,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Only the first debit row supplies the account number and description printed on the
             // check.
             check.accountNumber = grdDebit[1, ColNames.AccountNumber].ToString();
-            check.description = grdDebit[1, ColNames.Description].ToString();
+            check.description = Convert.ToString(grdDebit[1, ColNames.Description]);
             check.remittedTo = cmbVendorName.Text;
 
             check.totalAmountDue = check.amountDue;
