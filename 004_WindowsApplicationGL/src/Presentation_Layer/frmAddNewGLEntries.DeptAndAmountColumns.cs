@@ -40,6 +40,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void deptColHandler(C1FlexGrid grd, string department)
         {
             decimal decSumCredit = 0;
+            decimal decDebitTotal = 0;
 
             // Reloads depts first so that accounts added elsewhere are found by the lookup below.
             initCmbDept();
@@ -57,9 +58,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                     decSumCredit = addTotalAmount(grdCredit);
 
                     // This is an exact decimal comparison, so 100.00 against 99.999 counts as
-                    // unbalanced. decimal.Parse throws if the debit total box is empty or not a
-                    // number.
-                    if (decSumCredit == decimal.Parse(txtDebitTotalAmount.Text))//All balanced, go to btnOk directly
+                    // unbalanced. An empty or non-numeric debit total box also counts as
+                    // unbalanced.
+                    if (decimal.TryParse(txtDebitTotalAmount.Text, out decDebitTotal) && decSumCredit == decDebitTotal)//All balanced, go to btnOk directly
                     {
                         btnOk.Focus();
 
@@ -96,7 +97,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         decSumCredit = addTotalAmount(grdCredit);
 
-                        if (decSumCredit == decimal.Parse(txtDebitTotalAmount.Text))//All balanced, go to btnOk directly
+                        if (decimal.TryParse(txtDebitTotalAmount.Text, out decDebitTotal) && decSumCredit == decDebitTotal)//All balanced, go to btnOk directly
                         {
                             btnOk.Focus();
 
@@ -144,7 +145,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                                 {
                                     decSumCredit = addTotalAmount(grdCredit);
 
-                                    if (decSumCredit == decimal.Parse(txtDebitTotalAmount.Text))//All balanced, go to btnOk directly
+                                    if (decimal.TryParse(txtDebitTotalAmount.Text, out decDebitTotal) && decSumCredit == decDebitTotal)//All balanced, go to btnOk directly
                                     {
                                         btnOk.Focus();
 
@@ -176,7 +177,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                             {
                                 decSumCredit = addTotalAmount(grdCredit);
 
-                                if (decSumCredit == decimal.Parse(txtDebitTotalAmount.Text))//All balanced, go to btnOk directly
+                                if (decimal.TryParse(txtDebitTotalAmount.Text, out decDebitTotal) && decSumCredit == decDebitTotal)//All balanced, go to btnOk directly
                                 {
                                     btnOk.Focus();
 
@@ -204,7 +205,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         {
                             decSumCredit = addTotalAmount(grdCredit);
 
-                            if (decSumCredit == decimal.Parse(txtDebitTotalAmount.Text))//All balanced, go to btnOk directly
+                            if (decimal.TryParse(txtDebitTotalAmount.Text, out decDebitTotal) && decSumCredit == decDebitTotal)//All balanced, go to btnOk directly
                             {
                                 btnOk.Focus();
 
@@ -295,12 +296,11 @@ namespace WindowsApplication_GL.Presentation_Layer
         private string FormatUseAutomatedDecimalPointEntry(decimal amount)
         {
             string strAmount = string.Empty;
-            string numberToString = amount.ToString();
+            string numberToString = amount.ToString(System.Globalization.CultureInfo.InvariantCulture);
 
             decimal x = 0;
 
-            // The check uses the culture-formatted string, so it follows the current culture's
-            // decimal separator.
+            // The check uses the invariant-culture string, so the separator is always ".".
             if (numberToString.Contains(".") == true)
             {
                 strAmount = amount.ToString("N2");
