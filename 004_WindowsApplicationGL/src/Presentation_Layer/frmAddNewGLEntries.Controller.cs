@@ -339,9 +339,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private bool isDateEditBoxEmpty()
         {
-            // EmptyAsNull is read here as the empty-date signal; returning true means validation
-            // failed.
-            if (dateEditDate.EmptyAsNull == true)
+            // A date box that holds no DateTime value counts as empty; returning true means
+            // validation failed.
+            if (!(dateEditDate.Value is DateTime))
             {
                 MessageBox.Show("Entry date is a required field and is currently empty.", "Input Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 dateEditDate.Focus();
