@@ -443,8 +443,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                chart = coas.Find(delegate (ChartOfAccountsTable i)
-                { return i.accountNumber == float.Parse(cmbDepreciationContraAccount.Text); });
+                float contraNo;
+                if (float.TryParse(cmbDepreciationContraAccount.Text, out contraNo))
+                    chart = coas.Find(delegate (ChartOfAccountsTable i)
+                    { return i.accountNumber == contraNo; });
 
                 if (chart == null)
                 {
@@ -473,8 +475,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                ChartOfAccountsTable chart = coas.Find(delegate (ChartOfAccountsTable i)
-                { return i.accountNumber == float.Parse(cmbDepreciationExpenseAccount.Text); });
+                ChartOfAccountsTable chart = null;
+                float expenseNo;
+                if (float.TryParse(cmbDepreciationExpenseAccount.Text, out expenseNo))
+                    chart = coas.Find(delegate (ChartOfAccountsTable i)
+                    { return i.accountNumber == expenseNo; });
 
                 if (chart == null)
                 {
@@ -882,6 +887,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         // The department step is skipped when there are no departments, because
                         // that combo is disabled.
+                        if (depts == null) initCmbDepartmentCode();
                         if (depts.Count > 0)
                             cmbDepartmentCode.Focus();
                         else
@@ -905,6 +911,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void cmbDepreciationExpenseAccount_SelectionChangeCommitted(object sender, EventArgs e)
         {
+            if (depts == null) initCmbDepartmentCode();
             if (depts.Count > 0)
                 cmbDepartmentCode.Focus();
             else
