@@ -379,7 +379,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             bool flagBox = false;
 
-            if (dateEditDate.EmptyAsNull)
+            if (dateEditDate.ValueIsDbNull || dateEditDate.Value == null || String.IsNullOrWhiteSpace(dateEditDate.Text))
             {
                 MessageBox.Show("Date is a required field for any given transaction! Please enter a valid date.", "GL", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 dateEditDate.Focus();
