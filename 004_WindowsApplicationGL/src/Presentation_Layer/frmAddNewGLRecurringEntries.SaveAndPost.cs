@@ -228,9 +228,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // in Y-1, ys is the same day in Y-2, and yankipare is the close day and month in
                 // Y-1.
                 int month_ = glYearEndClose.date.Value.Month + 1;
-                if (month_ == 12) month_ = 1;
+                if (month_ == 13) month_ = 1;
 
-                DateTime? ye = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - 1, month_, 1));
+                DateTime? ye = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - 1 + (month_ == 1 ? 1 : 0), month_, 1));
                 DateTime? ys = new DateTime?(new DateTime(ye.Value.Year - 1, ye.Value.Month, 1));
                 DateTime? yankipare = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, glYearEndClose.date.Value.Day));
                 // Only entry dates before ye trigger the warning. Later dates post without asking.
@@ -308,10 +308,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<GLRecurringEntriesDetailsTable> lstEditedDetails = lstRecurringDetails.FindAll(x => x.id != 0);
             List<GLRecurringEntriesDetailsTable> lstNewlyAddedDetails = lstRecurringDetails.FindAll(x => x.id == 0);
 
-            if (lstEditedDetails.Count > 0)
+            if (lstEditedDetails.Count > 0 || lstExistingDetailsFromDb.Count > 0)
             {
-                // Stored rows whose id is no longer in the grid are removed. This pass runs only
-                // when at least one edited row exists.
+                // Stored rows whose id is no longer in the grid are removed. This pass runs when
+                // an edited row or a stored row exists.
                 List<GLRecurringEntriesDetailsTable> lstDeletedDetails = lstExistingDetailsFromDb.Where(x => !lstRecurringDetails.Select(y => y.id).Contains(x.id)).ToList();
 
                 if (lstDeletedDetails.Count > 0)
@@ -322,7 +322,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     }
                 }
 
-                glc.updateGLRecurringEntriesDetails(lstEditedDetails);
+                if (lstEditedDetails.Count > 0) glc.updateGLRecurringEntriesDetails(lstEditedDetails);
             }
 
             // New rows are saved last, after deletions and updates.
@@ -342,7 +342,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<GLRecurringEntriesDetailsTable> lstEditedDetails = lstRecurringDetails.FindAll(x => x.id != 0);
             List<GLRecurringEntriesDetailsTable> lstNewlyAddedDetails = lstRecurringDetails.FindAll(x => x.id == 0);
 
-            if (lstEditedDetails.Count > 0)
+            if (lstEditedDetails.Count > 0 || lstExistingDetailsFromDb.Count > 0)
             {
                 List<GLRecurringEntriesDetailsTable> lstDeletedDetails = lstExistingDetailsFromDb.Where(x => !lstRecurringDetails.Select(y => y.id).Contains(x.id)).ToList();
 
@@ -354,7 +354,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     }
                 }
 
-                glc.updateGLRecurringEntriesDetails(lstEditedDetails);
+                if (lstEditedDetails.Count > 0) glc.updateGLRecurringEntriesDetails(lstEditedDetails);
             }
 
             if (lstNewlyAddedDetails.Count > 0) glc.saveGLRecurringEntriesDetails(lstNewlyAddedDetails);
@@ -419,6 +419,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (idRecurringEntry == 0)
             {
                 idLedger = saveAndPostNewLedgerEntryForm();
+                if (idLedger == 0) return;
                 saveAndPostNewRecurringEntryForm(idLedger);
                 MessageBox.Show(eSTtrkpk2xnMmkLUTv.eHJNYN113(376148), eSTtrkpk2xnMmkLUTv.eHJNYN113(376248), MessageBoxButtons.OK, MessageBoxIcon.Information);
                 clearFormForNextEntry();
@@ -426,6 +427,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 idLedger = saveAndPostNewLedgerEntryForm();
+                if (idLedger == 0) return;
                 saveAndPostUpdatedRecurringEntryForm(idLedger);
                 MessageBox.Show(eSTtrkpk2xnMmkLUTv.eHJNYN113(376264), eSTtrkpk2xnMmkLUTv.eHJNYN113(376368), MessageBoxButtons.OK, MessageBoxIcon.Information);
                 this.Close();
