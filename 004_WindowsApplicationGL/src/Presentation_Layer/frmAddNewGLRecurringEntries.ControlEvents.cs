@@ -285,9 +285,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 grd[grd.Row, "DeptID"] = dept.id;
 
-                // After a mouse pick, selection moves to the same column one row down, ready for
-                // the next department.
-                grd.Select(grd.Row + 1, grd.Cols["DepartmentCode"].Index);
+                // After a mouse pick, selection moves to the same column one row down, when a row
+                // exists below, ready for the next department.
+                if (grd.Row + 1 < grd.Rows.Count)
+                    grd.Select(grd.Row + 1, grd.Cols["DepartmentCode"].Index);
             }
 
         }
