@@ -167,16 +167,16 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (!recurringEntryDetail.credit)
                 {
-                    // Unlike the vendor prefill, the result is not checked for null, so a detail
-                    // whose idAccount is missing from coas throws on the next line.
+                    // Unlike the vendor prefill, a detail whose idAccount is missing from coas is
+                    // still shown, with its account number and description left blank.
                     coa = coas.Find(x => x.id == recurringEntryDetail.idAccount);
                     // Row 1 is written in place and a new row is added only from the second line
                     // on, so the grid is taken to already hold one empty data row below its
                     // header.
                     if (row > 1)
                         grdDebit.Rows.Add();
-                    grdDebit[row, "accountNumber"] = coa.accountNumber.ToString();
-                    grdDebit[row, "description"] = coa.accountName.ToString();
+                    grdDebit[row, "accountNumber"] = coa != null ? coa.accountNumber.ToString() : string.Empty;
+                    grdDebit[row, "description"] = coa != null ? coa.accountName.ToString() : string.Empty;
                     grdDebit[row, "amount"] = recurringEntryDetail.amount.ToString("C");
                     // The department cells are left empty when no departments exist or the
                     // detail's department is not in the list; the account and amount are still
@@ -208,8 +208,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     coa = coas.Find(x => x.id == recurringEntryDetail.idAccount);
                     if (row > 1)
                         grdCredit.Rows.Add();
-                    grdCredit[row, "accountNumber"] = coa.accountNumber.ToString();
-                    grdCredit[row, "description"] = coa.accountName.ToString();
+                    grdCredit[row, "accountNumber"] = coa != null ? coa.accountNumber.ToString() : string.Empty;
+                    grdCredit[row, "description"] = coa != null ? coa.accountName.ToString() : string.Empty;
                     grdCredit[row, "amount"] = recurringEntryDetail.amount.ToString("C");
                     if (depts.Count != 0)
                     {
@@ -344,9 +344,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             if (isThere)
             {
-                // With no current selection the last remembered id is used, which picks the right
-                // vendor when two vendors share the same name; without one the first name match
-                // wins.
+                // With no current selection the last remembered id is used while its vendor still
+                // has the typed name, which picks the right vendor when two vendors share the same
+                // name; otherwise the first name match wins.
                 if (cmbVendorName.SelectedValue == null)
                 {
                     if (selectedValue == "")
@@ -354,7 +354,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         vendor = vendors.Find(x => x.vendorName == test);
                     }
                     else
-                        vendor = vendors.Find(x => x.id.ToString() == selectedValue);
+                        vendor = vendors.Find(x => x.id.ToString() == selectedValue && x.vendorName == test) ?? vendors.Find(x => x.vendorName == test);
                 }
                 else
                 {
