@@ -499,6 +499,18 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
+                int terms, days;
+                float percentage;
+                if ((txtPaymentTerms.Text != string.Empty && !int.TryParse(txtPaymentTerms.Text, out terms))
+                    || (txtDiscountPercentage.Text != string.Empty && !float.TryParse(txtDiscountPercentage.Text, out percentage))
+                    || (txtDaysDiscount.Text != string.Empty && !int.TryParse(txtDaysDiscount.Text, out days)))
+                {
+                    MessageBox.Show("Payment terms, discount percentage and discount days must be numbers.", "Invalid input", MessageBoxButtons.OK,
+                            MessageBoxIcon.Error);
+                    txtPaymentTerms.Focus();
+                    this.DialogResult = System.Windows.Forms.DialogResult.Cancel;
+                    return;
+                }
                 SaveVendorInfo();
                 vendorCode = txtVendorID.Text;
             }
