@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Drawing;
+using System.IO;
 using System.Windows.Forms;
 using C1.C1Report;
 using CoolPrintPreview;
@@ -93,7 +94,11 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void c1Button1_Click(object sender, EventArgs e)
         {
-            pBoxSignature.Image.Save(@"C:\Users\user\Documents\Signatures\signature.png");
+            if (pBoxSignature.Image == null) return;
+
+            string path = @"C:\Users\user\Documents\Signatures\signature.png";
+            Directory.CreateDirectory(Path.GetDirectoryName(path));
+            pBoxSignature.Image.Save(path);
         }
     }
 }
