@@ -193,12 +193,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             DialogResult result = MessageBox.Show("You will lose any data entered that has not been statemented, and have it take effect in the General Ledger. Please do not turn off the computer until you are done.\n\nDo you wish to Save your data?", "Save", MessageBoxButtons.YesNo, MessageBoxIcon.Question);
             if (result == DialogResult.Yes)
             {
-                // The previous work-in-progress file is deleted before a new one is written, so
+                // The previous work-in-progress file is deleted after a new one is written, so
                 // only the latest snapshot remains.
+                saveBankReconcilationXml();
+
                 if (savedOptions.fileInProgress != String.Empty)
                     File.Delete(savedOptions.fileInProgress);
-
-                saveBankReconcilationXml();
             }
             else if (result == DialogResult.No)
             {
@@ -341,7 +341,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Checkbook balance = COA opening balance + deposits - checks. For example, 1000.00 +
             // 250.00 - 100.00 = 1150.00.
-            txtCheckbookBalance.Text = numToString(decimal.Parse(txtCOABalance.Text) + decimal.Parse(txtTotalDeposit.Text) - decimal.Parse(txtTotalChecks.Text));
+            txtCheckbookBalance.Text = numToString(stringToNum(txtCOABalance.Text) + stringToNum(txtTotalDeposit.Text) - stringToNum(txtTotalChecks.Text));
 
             txtPlusDepositsNotPosted.Text = numToString(plusDepositsNotPosted);
             txtMinusChargesNotPosted.Text = numToString(minusChargesNotPosted);
@@ -349,7 +349,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Adjusted checkbook = checkbook balance + deposits not posted - charges not posted.
             // For example, 1150.00 + 20.00 - 20.00 = 1150.00.
             txtAdjustedCheckbookBalance.Text = numToString(
-                decimal.Parse(txtCheckbookBalance.Text) +
+                stringToNum(txtCheckbookBalance.Text) +
                 plusDepositsNotPosted - minusChargesNotPosted);
 
             decimal txtPlusDepositsNotClearedValue = 0.00M;
@@ -366,18 +366,18 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 
 
-            txtBankStatementBalances.Text = numToString(decimal.Parse(txtBankBalance.Text));
+            txtBankStatementBalances.Text = numToString(stringToNum(txtBankBalance.Text));
             txtPlusDepositsNotCleared.Text = numToString(txtPlusDepositsNotClearedValue);
             txtMinusChecksNotCleared.Text = numToString(txtMinusChecksNotClearedValue);
 
             // Adjusted bank = statement balance + deposits not cleared - checks not cleared. For
             // example, 1200.00 + 50.00 - 100.00 = 1150.00.
-            txtAdjustedBankBalances.Text = numToString(decimal
-                .Parse(txtBankStatementBalances.Text) +
+            txtAdjustedBankBalances.Text = numToString(stringToNum(
+                txtBankStatementBalances.Text) +
                 txtPlusDepositsNotClearedValue - txtMinusChecksNotClearedValue);
 
             // A difference of exactly zero is the only state that enables the Accept button.
-            pleaseBalance = decimal.Parse(txtAdjustedCheckbookBalance.Text) - decimal.Parse(txtAdjustedBankBalances.Text);
+            pleaseBalance = stringToNum(txtAdjustedCheckbookBalance.Text) - stringToNum(txtAdjustedBankBalances.Text);
 
             if (pleaseBalance == 0.0M)
             {
@@ -417,12 +417,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         /// <summary>
         /// decimal.Parse uses the current culture, and it throws on text that is not a number.
+        /// Empty text is read as zero.
         /// </summary>
         private decimal stringToNum(string number)
         {
             decimal dec;
             dec = 0.00M;
-            dec = decimal.Parse(number);
+            if (!String.IsNullOrEmpty(number))
+                dec = decimal.Parse(number);
 
             return dec;
         }
