@@ -218,10 +218,10 @@ namespace WindowsApplication_GL.Presentation_Layer
         private string CreateADirectory()
         {
             string pathString = VeltaTec.bankRecPath;
-            string yearDirStr = pathString + "\\";
+            string yearDirStr = pathString + "\\" + this.savedOptions.endDate.Value.ToString("yyyy") + "\\";
             string newPathString = String.Empty;
             // yearDirStr already ends in a backslash, so a second one is appended here, e.g.
-            // bankRecPath\\March-1000; Windows path handling collapses the doubled separator.
+            // bankRecPath\2023\\March-1000; Windows path handling collapses the doubled separator.
             newPathString = yearDirStr + "\\" + this.savedOptions.endDate.Value.ToString("MMMM") + '-' + this.savedOptions.accountNumbers;
 
             // The base folder is created first when missing so a failure there can be reported
@@ -510,8 +510,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             HitTestInfo ht = grdBankReconcilationDebits.HitTest(e.X, e.Y);
             // The hit test is taken before anything else so a click anywhere on the grid yields
-            // the column under the cursor; ht.Column can be -1 outside any column, and the indexer
-            // on the next statement is reached for every click, not only header clicks.
+            // the column under the cursor; ht.Column can be -1 outside any column, and then the
+            // column sort flag below is left unset.
             if (orderDebits.ToString() == "Ascending")
             {
                 if (ht.Column == 0)
@@ -521,7 +521,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
 
             // set sort flag in the column
-            grdBankReconcilationDebits.Cols[ht.Column].Sort = orderDebits;
+            if (ht.Column >= 0)
+                grdBankReconcilationDebits.Cols[ht.Column].Sort = orderDebits;
             HitTestTypeEnum x = ht.Type;
 
             // Sorting runs only when the hit type reads "None", so clicks that land on ordinary
