@@ -37,14 +37,15 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             // This runs before the header check, so a click on any cell, not only a header, also
             // sets the clicked column's Sort flag.
-            grdBankReconcilationCredits.Cols[hi.Column].Sort = orderCredits;
+            if (hi.Column >= 0)
+                grdBankReconcilationCredits.Cols[hi.Column].Sort = orderCredits;
             if (hi.Type.ToString() == "ColumnHeader")
             {
                 if (hi.Column == 0)  //ID
                 {
-                    // Ascending and Descending both differ from UseColSort, so this branch takes
-                    // precedence over the else-if below.
-                    if (grdBankReconcilationCredits.Cols[0].Sort.ToString() != "UseColSort") //first click
+                    // Any flag other than Ascending takes this branch; an ascending column falls
+                    // through to the else-if below.
+                    if (grdBankReconcilationCredits.Cols[0].Sort.ToString() != "Ascending") //first click
                     {
                         // Sorting the bound list itself, not the grid, keeps the grid rows and
                         // bankReconcilationCreditEntries in the same order. Refresh then redraws
@@ -63,7 +64,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else if (hi.Column == 1)  //Bank Trns Serial Number
                 {
-                    if (grdBankReconcilationCredits.Cols[1].Sort.ToString() != "UseColSort") //first click
+                    if (grdBankReconcilationCredits.Cols[1].Sort.ToString() != "Ascending") //first click
                     {
                         this.bankReconcilationCreditEntries.Sort((p, q) => p.BankTrnsSerialNumber.CompareTo(q.BankTrnsSerialNumber));
                         orderCredits = SortFlags.Ascending;
@@ -79,7 +80,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else if (hi.Column == 2)  //Statement Date
                 {
-                    if (grdBankReconcilationCredits.Cols[2].Sort.ToString() != "UseColSort") //first click
+                    if (grdBankReconcilationCredits.Cols[2].Sort.ToString() != "Ascending") //first click
                     {
                         this.bankReconcilationCreditEntries.Sort((p, q) => p.StatementDate.CompareTo(q.StatementDate));
                         // This draws the sort glyph on the debits grid, while the data sorted is
@@ -97,7 +98,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else if (hi.Column == 3)  //Statement Balamce
                 {
-                    if (grdBankReconcilationCredits.Cols[3].Sort.ToString() != "UseColSort") //first click
+                    if (grdBankReconcilationCredits.Cols[3].Sort.ToString() != "Ascending") //first click
                     {
                         this.bankReconcilationCreditEntries.Sort((p, q) => p.StatementBalance.CompareTo(q.StatementBalance));
                         orderCredits = SortFlags.Ascending;
