@@ -160,10 +160,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                     string[] accountNumbers = cmbCashAccountNumber.Text.Split(',');
                     foreach (string account in accountNumbers)
                     {
-                        // float.Parse throws a FormatException for any piece that is not a number,
-                        // such as an empty piece from ",,". Each piece is matched against
-                        // accountNumber as a float.
-                        ChartOfAccountsTable coa = coas.Find(i => i.accountNumber == float.Parse(account));
+                        // A piece that is not a number, such as an empty piece from ",,", is
+                        // treated as unknown. Each piece is matched against accountNumber as a float.
+                        float accountValue;
+                        ChartOfAccountsTable coa = float.TryParse(account, out accountValue) ? coas.Find(i => i.accountNumber == accountValue) : null;
                         if (coa == null)
                         {
                             MessageBox.Show("The Cash Account Number " + account + " does not exist.\n"
@@ -179,9 +179,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    // A single entry is parsed the same way. Any non-numeric text throws here
-                    // instead of showing the "does not exist" message.
-                    ChartOfAccountsTable coaCurrent = coas.Find(i => i.accountNumber == float.Parse(cmbCashAccountNumber.Text));
+                    // A single entry is parsed the same way. Any non-numeric text is treated as
+                    // unknown and shows the "does not exist" message.
+                    float accountValue;
+                    ChartOfAccountsTable coaCurrent = float.TryParse(cmbCashAccountNumber.Text, out accountValue) ? coas.Find(i => i.accountNumber == accountValue) : null;
                     if (coaCurrent == null)
                     {
                         MessageBox.Show("The Cash Account Number " + cmbCashAccountNumber.Text + " does not exist.\n"
@@ -358,7 +359,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Pressing Enter reloads the account list from the controller each time before
                 // deciding where focus goes.
                 initCmbCashAccountNumber();
-                if (coas.Count > 0)
+                if (coas != null && coas.Count > 0)
                 {
                     // With accounts loaded, an empty entry opens the list for picking, and a
                     // filled entry moves on to the Ok button.
@@ -431,6 +432,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                                 + (userOptions.endDate.Value.Year - 1).ToString() + "\".\nPara cerrar un año vaya a la ventana "
                                 + "\"Cierre Anual\"", "TAREA DORVOLIO - GL",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return;
             }
 
 
