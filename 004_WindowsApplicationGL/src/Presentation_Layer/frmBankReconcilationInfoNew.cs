@@ -151,7 +151,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         // Account numbers are compared as floats, so the text is parsed before
                         // matching. Each comma-separated entry must exist in the list.
-                        ChartOfAccountsTable coas1 = coas.Find(i => i.accountNumber == float.Parse(account));
+                        float accountValue;
+                        ChartOfAccountsTable coas1 = float.TryParse(account, out accountValue) ? coas.Find(i => i.accountNumber == accountValue) : null;
 
                         if (coas1 == null)
                         {
@@ -163,7 +164,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    ChartOfAccountsTable coas1 = coas.Find(i => i.accountNumber == float.Parse(cmbCashAccountNumber.Text));
+                    float textValue;
+                    ChartOfAccountsTable coas1 = float.TryParse(cmbCashAccountNumber.Text, out textValue) ? coas.Find(i => i.accountNumber == textValue) : null;
                     if (coas1 == null)
                     {
                         MessageBox.Show("The provided cash account number: " + cmbCashAccountNumber.Text + " does not exist.", "Cash Account Number", MessageBoxButtons.OK, MessageBoxIcon.Error);
@@ -321,7 +323,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // latest chart of accounts.
                 initCmbCashAccountNumber();
 
-                if (coas.Count != 0)
+                if (coas != null && coas.Count != 0)
                 {
                     // With no text yet, the list is opened for picking; otherwise focus jumps to
                     // OK.
@@ -418,6 +420,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (!yearEndClose(userOptions))
             {
                 MessageBox.Show("You cannot select to print a report where the Start Date is less than the Current Year less one, " + (userOptions.endDate.Value.Year - 1).ToString() + ".", "Start Date", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return;
             }
 
             // The validator accepts comma-separated lists, but this screen reconciles a single
