@@ -179,7 +179,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // The stored order is written to the clicked column before the hit type is checked. A
             // click outside a header still changes that column's sort flag.
-            grdBankReconcilationDebits.Cols[hti.Column].Sort = orderDebits;
+            if (hti.Column >= 0)
+                grdBankReconcilationDebits.Cols[hti.Column].Sort = orderDebits;
 
             if (hti.Type.ToString() == eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(190250))
             {
@@ -321,7 +322,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // As on the deposit grid, the stored order is applied to the clicked column before the
             // hit type is checked.
-            grdBankReconcilationCredits.Cols[hti.Column].Sort = orderCredits;
+            if (hti.Column >= 0)
+                grdBankReconcilationCredits.Cols[hti.Column].Sort = orderCredits;
 
             if (hti.Type.ToString() == eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(190466))
             {
