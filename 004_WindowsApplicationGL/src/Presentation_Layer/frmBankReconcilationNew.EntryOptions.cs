@@ -87,7 +87,10 @@ namespace WindowsApplication_GL.Presentation_Layer
       deposits = stringToNum(txtDepositAmount.Text);
       checks = stringToNum(txtChargeAmount.Text);
 
-      txtCheckbookBalance.Text = numToString(Decimal.Parse(txtCOABalanceFromBank.Text) + Decimal.Parse(txtTotalDepositFromBank.Text) - Decimal.Parse(txtTotalChecksFromBank.Text));
+      Decimal coaBalanceFromBank;
+      if (!Decimal.TryParse(txtCOABalanceFromBank.Text, out coaBalanceFromBank))
+        return;
+      txtCheckbookBalance.Text = numToString(coaBalanceFromBank + Decimal.Parse(txtTotalDepositFromBank.Text) - Decimal.Parse(txtTotalChecksFromBank.Text));
       txtPlusDepositsNotPosted.Text = numToString(deposits);
       txtMinusChargesNotPosted.Text = numToString(checks);
       txtAdjustedCheckbookBalance.Text = numToString(Decimal.Parse(txtCheckbookBalance.Text) + deposits - checks);
