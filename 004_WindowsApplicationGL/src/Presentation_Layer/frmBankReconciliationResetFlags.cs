@@ -43,8 +43,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         bool grdDebitActive;
         /// <summary>
-        /// One order is shared by all debit columns, so the direction recorded after sorting one
-        /// column carries over to the next column clicked.
+        /// One order is shared by all debit columns, so the next direction recorded after sorting
+        /// one column carries over to the next column clicked.
         /// </summary>
         SortFlags orderDebits;
         SortFlags orderCredits;
@@ -122,7 +122,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             glController.initDataForReports();
             bankReconcilationEntries = glController.populateBankReconcilation(options);
             // Sorting by date before the split starts both grids in date order. Rows without an
-            // entryDate come first here, but sorting them by column 0 later throws on .Value.
+            // entryDate come first here, and sorting by column 0 later treats them as earlier than any date.
             bankReconcilationEntries = bankReconcilationEntries.OrderBy(i => i.entryDate).ToList();
             setBankReconcilationDebitEntries();
             setBankReconcilationCreditEntries();
@@ -234,14 +234,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                         // The bound list itself is sorted in place. Refresh then shows the new
                         // order because the grid reads the same list.
                         bankReconcilationDebitEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
-                        { return br1.entryDate.Value.CompareTo(br2.entryDate.Value); });
-                        orderDebits = SortFlags.Ascending;
+                        { return Nullable.Compare(br1.entryDate, br2.entryDate); });
+                        orderDebits = SortFlags.Descending;
                     }
                     else if(grdBankReconcilationDebits.Cols[0].Sort.ToString() == "Descending")
                     {
                         bankReconcilationDebitEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
-                        { return br2.entryDate.Value.CompareTo(br1.entryDate.Value); });
-                        orderDebits = SortFlags.Descending;
+                        { return Nullable.Compare(br2.entryDate, br1.entryDate); });
+                        orderDebits = SortFlags.Ascending;
                     }
 
                     grdBankReconcilationDebits.Refresh();
@@ -252,13 +252,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         bankReconcilationDebitEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br1.checkNumber.CompareTo(br2.checkNumber); });
-                        orderDebits = SortFlags.Ascending;
+                        orderDebits = SortFlags.Descending;
                     }
                     else if(grdBankReconcilationDebits.Cols[1].Sort.ToString() == "Descending")
                     {
                         bankReconcilationDebitEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br2.checkNumber.CompareTo(br1.checkNumber); });
-                        orderDebits = SortFlags.Descending;
+                        orderDebits = SortFlags.Ascending;
                     }
 
                     grdBankReconcilationDebits.Refresh();
@@ -273,13 +273,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                         { return br1.vendorDescription.CompareTo(br2.vendorDescription); });
                         // Only the description column draws the ascending glyph explicitly.
                         grdBankReconcilationDebits.ShowSortAt(SortFlags.Ascending,ht.Column);
-                        orderDebits = SortFlags.Ascending;
+                        orderDebits = SortFlags.Descending;
                     }
                     else if(grdBankReconcilationDebits.Cols[2].Sort.ToString() == "Descending")
                     {
                         bankReconcilationDebitEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br2.vendorDescription.CompareTo(br1.vendorDescription); });
-                        orderDebits = SortFlags.Descending;
+                        orderDebits = SortFlags.Ascending;
                     }
 
 
@@ -291,13 +291,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         bankReconcilationDebitEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br1.debitAmount.CompareTo(br2.debitAmount); });
-                        orderDebits = SortFlags.Ascending;
+                        orderDebits = SortFlags.Descending;
                     }
                     else if(grdBankReconcilationDebits.Cols[3].Sort.ToString() == "Descending")
                     {
                         bankReconcilationDebitEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br2.debitAmount.CompareTo(br1.debitAmount); });
-                        orderDebits = SortFlags.Descending;
+                        orderDebits = SortFlags.Ascending;
                     }
 
                     grdBankReconcilationDebits.Refresh();
@@ -323,14 +323,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                     if (grdBankReconcilationCredits.Cols[0].Sort.ToString() != "Descending")
                     {
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
-                        { return br1.entryDate.Value.CompareTo(br2.entryDate.Value); });
-                        orderCredits = SortFlags.Ascending;
+                        { return Nullable.Compare(br1.entryDate, br2.entryDate); });
+                        orderCredits = SortFlags.Descending;
                     }
                     else if (grdBankReconcilationCredits.Cols[0].Sort.ToString() == "Descending")
                     {
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
-                        { return br2.entryDate.Value.CompareTo(br1.entryDate.Value); });
-                        orderCredits = SortFlags.Descending;
+                        { return Nullable.Compare(br2.entryDate, br1.entryDate); });
+                        orderCredits = SortFlags.Ascending;
                     }
 
                     grdBankReconcilationCredits.Refresh();
@@ -341,13 +341,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br1.checkNumber.CompareTo(br2.checkNumber); });
-                        orderCredits = SortFlags.Ascending;
+                        orderCredits = SortFlags.Descending;
                     }
                     else if (grdBankReconcilationCredits.Cols[1].Sort.ToString() == "Descending")
                     {
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br2.checkNumber.CompareTo(br1.checkNumber); });
-                        orderCredits = SortFlags.Descending;
+                        orderCredits = SortFlags.Ascending;
                     }
 
                     grdBankReconcilationCredits.Refresh();
@@ -359,13 +359,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br1.vendorDescription.CompareTo(br2.vendorDescription); });
                         grdBankReconcilationCredits.ShowSortAt(SortFlags.Ascending, ht.Column);
-                        orderCredits = SortFlags.Ascending;
+                        orderCredits = SortFlags.Descending;
                     }
                     else if (grdBankReconcilationCredits.Cols[2].Sort.ToString() == "Descending")
                     {
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br2.vendorDescription.CompareTo(br1.vendorDescription); });
-                        orderCredits = SortFlags.Descending;
+                        orderCredits = SortFlags.Ascending;
                     }
 
 
@@ -377,13 +377,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                     {
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br1.creditAmount.CompareTo(br2.creditAmount); });
-                        orderCredits = SortFlags.Ascending;
+                        orderCredits = SortFlags.Descending;
                     }
                     else if (grdBankReconcilationCredits.Cols[3].Sort.ToString() == "Descending")
                     {
                         bankReconcilationCreditEntries.Sort(delegate (BankRecTable br1, BankRecTable br2)
                         { return br2.creditAmount.CompareTo(br1.creditAmount); });
-                        orderCredits = SortFlags.Descending;
+                        orderCredits = SortFlags.Ascending;
                     }
 
                     grdBankReconcilationCredits.Refresh();
