@@ -73,8 +73,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbDept.Splits[0].DisplayColumns["departmentName"].Width = widthCol2;
             // The drop-down is exactly as wide as both measured columns together.
             cmbDept.DropDownWidth = widthCol1 + widthCol2;
-            // Text is set to the "000" ID, while the "All Departments" check in btnOk_Click
-            // compares against the display name.
+            // Text is set to the "000" ID, which the "All Departments" check in btnOk_Click
+            // compares against.
             cmbDept.Text = depts[0].departmentID;
         }
 
@@ -384,9 +384,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (chkBoxPrintForDepartmentId.Checked)
             {
                 // The "000" entry has the display name "All Departments". This check compares Text
-                // to that name, so it holds only while the combo shows the name rather than the
-                // ID.
-                if (cmbDept.Text == "All Departments") userOptions.idDept = -1;
+                // to that entry's ID, which is what the combo shows.
+                if (cmbDept.Text == "000") userOptions.idDept = -1;
                 else
                 {
                     MainDepartmentsTable deptItem = depts.Find(i => i.departmentID == cmbDept.Text);
