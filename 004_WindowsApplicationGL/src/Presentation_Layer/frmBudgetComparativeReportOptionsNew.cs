@@ -189,12 +189,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         /// <summary>
         /// Sets the ending date to the last day of the starting month. For example, 2024-02-10
-        /// gives 2024-02-29 and 2023-02-10 gives 2023-02-28. The starting text must parse as a
-        /// date.
+        /// gives 2024-02-29 and 2023-02-10 gives 2023-02-28. Nothing changes when the starting
+        /// text does not parse as a date.
         /// </summary>
         private void setEndOfMonthDate()
         {
-            DateTime startingDate = Convert.ToDateTime(dateStarting.Text);
+            DateTime startingDate;
+            if (!DateTime.TryParse(dateStarting.Text, out startingDate)) return;
 
             int lastDayOfMonth = DateTime.DaysInMonth(startingDate.Year, startingDate.Month);
 
