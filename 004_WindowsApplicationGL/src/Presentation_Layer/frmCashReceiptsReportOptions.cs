@@ -244,9 +244,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (account.Equals(string.Empty)) return true;
 
             // The text must parse as a float, and the match is exact float equality against
-            // accountNumber. Text the chart of accounts cannot represent, such as letters, throws
-            // from float.Parse rather than returning false.
-            ChartOfAccountsTable coa = coas.Find(i => i.accountNumber == float.Parse(account));
+            // accountNumber. Text the chart of accounts cannot represent, such as letters, returns
+            // false.
+            float accountNumber;
+            if (!float.TryParse(account, out accountNumber)) return false;
+            ChartOfAccountsTable coa = coas.Find(i => i.accountNumber == accountNumber);
             if (coa == null)
                 return false;
             else
@@ -263,6 +265,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // This parses the displayed text using the current culture. dateStarting shows a short
             // date with a short time, and the time part is dropped by building the date from year,
             // month and day.
+            if (dateStarting.Text == "") return;
             DateTime startOfMonth = Convert.ToDateTime(dateStarting.Text);
 
             // DaysInMonth handles month length and leap years. A start of 2024-02-10 gives
