@@ -302,10 +302,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (account.Equals(string.Empty))
                 return true;
 
-            // Convert.ToSingle throws FormatException on text that is not a number, so a typed
-            // value such as "abc" raises instead of returning false. Matching is by float equality
-            // against accountNumber, so "1010" and "1010.0" find the same account.
-            ChartOfAccountsTable coa = coas.Find(i => (i.accountNumber == Convert.ToSingle(account)));
+            // Text that is not a number, such as "abc", counts as not found. Matching is by float
+            // equality against accountNumber, so "1010" and "1010.0" find the same account.
+            float accountNumber;
+            if (!float.TryParse(account, out accountNumber))
+                return false;
+            ChartOfAccountsTable coa = coas.Find(i => (i.accountNumber == accountNumber));
             if (coa == null)
                 return false;
 
@@ -638,7 +640,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (chkUseMultipleCashAcctNums.Checked)
             {
                 // float.Parse cannot fail here on a value that reached this point, because
-                // verifyFormEntryInvalid already ran it through Convert.ToSingle. Keep that order
+                // verifyFormEntryInvalid already ran it through float.TryParse. Keep that order
                 // if validation is rearranged.
                 options.startAccountNumber = float.Parse(cmbBeginCashAcct.Text);
                 options.endAccountNumber = float.Parse(cmbEndCashAcct.Text);
