@@ -393,9 +393,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (csMasterConsolidateEntries.Count > 0)
                 {
-                    for (int i = 243; i < csMasterConsolidateEntries.Count; i++)
+                    for (int i = 0; i < csMasterConsolidateEntries.Count; i++)
                     {
-                        GLMasterConsolidateTable temp = csMasterConsolidateEntries.Find(u =>
+                        GLMasterConsolidateTable temp = ccMasterEntries.Find(u =>
                             u.beginningYear == csMasterConsolidateEntries[i].beginningYear &&
                             u.idChartOfAccounts == csMasterConsolidateEntries[i].idChartOfAccounts &&
                             u.idDepartment == csMasterConsolidateEntries[i].idDepartment
@@ -404,10 +404,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                         {
                             gl = new GLMasterTable();
                             gl.beginningYear = temp.beginningYear;
-                            gl.id = ccMasterEntries[i].id;
+                            gl.id = temp.id;
                             gl.idChartOfAccounts = temp.idChartOfAccounts;
                             gl.idDepartment = temp.idDepartment;
-                            gl.openingBalance = ccMasterEntries[i].openingBalance + temp.openingBalance;
+                            gl.openingBalance = temp.openingBalance + csMasterConsolidateEntries[i].openingBalance;
                         }
                     }
                 }
@@ -431,7 +431,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (this.coas.Count == companySelectedCoas.Count)
             {
                 string accountMistaches = string.Empty;
-                List<ChartOfAccountsTable> accountDif = this.coas.Where(tuy => companySelectedCoas.Exists(tt => tt.accountName != tuy.accountName || tt.accountNumber != tuy.accountNumber || tt.accountType != tuy.accountType)).ToList();
+                List<ChartOfAccountsTable> accountDif = this.coas.Where(tuy => !companySelectedCoas.Exists(tt => tt.accountName == tuy.accountName && tt.accountNumber == tuy.accountNumber && tt.accountType == tuy.accountType)).ToList();
                 if (accountDif.Count > 0)
                 {
                     foreach (ChartOfAccountsTable item in accountDif)
@@ -453,7 +453,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    accountDif = this.coas.Where(tuy => companySelectedCoas.Exists(tt => tt.accountNumber != tuy.accountNumber)).ToList();
+                    accountDif = this.coas.Where(tuy => !companySelectedCoas.Exists(tt => tt.accountNumber == tuy.accountNumber)).ToList();
                     if (accountDif.Count > 0)
                     {
                         accountMistaches = string.Empty;
