@@ -110,6 +110,29 @@ namespace WindowsApplication_GL.Presentation_Layer
                         MessageBoxButtons.YesNo, MessageBoxIcon.Question);
                 }
                 
+                //==> Identify depts with codes found in only one of the companies
+                var codesOnlyInOne = depts.Select(d => d.departmentID).Except(companySelectedDepts.Select(d => d.departmentID))
+                    .Union(companySelectedDepts.Select(d => d.departmentID).Except(depts.Select(d => d.departmentID))).ToList();
+                if (codesOnlyInOne.Count > 0)
+                {
+                    deptsDissimilarNames = string.Join(", ", codesOnlyInOne);
+
+                    if (numOfCompaniesSelected == 1)
+                    {
+                        MessageBox.Show(@"The company " + companySelected + " and the company " + this.txtBasisCompany.Text +
+                                                   " have the same number of main departments / cost centers. However, one or more main department / cost center" +
+                                                   " codes exist in only one of the companies.\n\nThe list of non-matching department codes is as follows:\n" + deptsDissimilarNames + "\n\n" +
+                                                   @"The integration does not support this kind of incompatibility between companies. Please fix it and try it again.", "Information",
+                        MessageBoxButtons.OK, MessageBoxIcon.Question);
+                        return DialogResult.Ignore;
+                    }
+                    return MessageBox.Show(@"The company " + companySelected + " and the company " + this.txtBasisCompany.Text +
+                                                   " have the same number of main departments / cost centers. However, one or more main department / cost center" +
+                                                   " codes exist in only one of the companies.\n\nThe list of non-matching department codes is as follows:\n" + deptsDissimilarNames + "\n\n" +
+                                                   @"The integration does not support this kind of incompatibility between companies. Please fix it and try it again."
+                                                   + "\n\nDo you want to continue anyway with other companies?", "Question",
+                        MessageBoxButtons.YesNo, MessageBoxIcon.Question);
+                }
             }
             else
             {
@@ -174,8 +197,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 
             }
-            // This is reached when the counts match and neither cross-check finds a conflict.
-            // Codes present in only one company with no shared name are not examined in that case.
+            // This is reached when the counts match and none of the checks finds a conflict.
+            // Codes present in only one company are reported before this point.
             return DialogResult.OK;
         }
 
