@@ -103,9 +103,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (deptsCompanySelectedThatMatchDepts.Count() != companySelectedDepts.Count())
             {
                 string notMatchingDepts = string.Empty;
-                // The listed departments are the basis departments absent from the selected
-                // company. This can differ from the set that caused the count mismatch above.
-                List<MainDepartmentsTable> deptsDiscrepency = depts.Where(p => !companySelectedDepts.Contains(p)).ToList();
+                // The listed departments are the selected company's departments absent from the
+                // basis set, which is the set that caused the count mismatch above.
+                List<MainDepartmentsTable> deptsDiscrepency = companySelectedDepts.Where(p => !depts.Contains(p)).ToList();
 
                 foreach (MainDepartmentsTable dept in deptsDiscrepency)
                 {
