@@ -81,7 +81,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (_openFile == DialogResult.OK)
             {
-                txtFile.Text = openFileDialog1.FileName;
+                txtFile.Text = Path.GetDirectoryName(openFileDialog1.FileName);
             }
         }
         private void btnConsolidate_Click(object sender, EventArgs e)
@@ -136,8 +136,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                         {
                             SaveCheck = true;
 
-                            // The results of the three Save methods are stored but do not affect
-                            // SaveCheck, so the export still runs when one of them returns false.
+                            // The results of the three Save methods are stored, and SaveCheck is
+                            // cleared when one of them returns false, so the export is skipped.
                             if (_checkAccount == true)
                             {
                                 AccountsConsolidated = this.SaveAccount();
@@ -152,6 +152,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                             {
                                 VendorsConsolidated = this.SaveBusinessVendors();
                             }
+
+                            SaveCheck = AccountsConsolidated && DepartmentsConsolidated && VendorsConsolidated;
                         }
                         else
                         {
@@ -251,8 +253,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                                     if (listCheckAccounts.GetItemChecked(iAccountName) == false)
                                     {
                                         string _accountName = listCheckAccounts.GetItemText(listCheckAccounts.Items[iAccountName]);
-                                        for (int iDeleteAccount = 0; iDeleteAccount < _dataAccount.Rows.Count; iDeleteAccount++)
+                                        for (int iDeleteAccount = _dataAccount.Rows.Count - 1; iDeleteAccount >= 0; iDeleteAccount--)
                                         {
+                                            if (_dataAccount.Rows[iDeleteAccount].RowState == DataRowState.Deleted)
+                                            {
+                                                continue;
+                                            }
+
                                             // The names are compared ignoring case, so every
                                             // account row whose name matches the unticked entry is
                                             // removed, including duplicates.
@@ -269,29 +276,30 @@ namespace WindowsApplication_GL.Presentation_Layer
                                 }
                             }
 
-                            // This counts only the unticked departments that come before the first
-                            // ticked one, and stops there. For example, ticks of [no, no, yes, no]
-                            // give 2, so the first two entries of mainDept are deleted and the
-                            // fourth is left alone.
+                            // This counts every unticked department. For example, ticks of
+                            // [no, no, yes, no] give 3, so the first, second and fourth entries of
+                            // mainDept are deleted.
                             int _counterDeptName = 0;
                             for (int iDept = 0; iDept < listCheckDepts.Items.Count; iDept++)
                             {
-                                if (listCheckDepts.GetItemChecked(iDept) == true)
+                                if (listCheckDepts.GetItemChecked(iDept) == false)
                                 {
-                                    break;
+                                    _counterDeptName += 1;
                                 }
-                                _counterDeptName += 1;
                             }
 
                             if (_counterDeptName != 0)
                             {
                                 // mainDept is indexed by list position, so it has to follow the
-                                // same order as listCheckDepts. If it holds fewer than
-                                // _counterDeptName entries, this throws and lands in the general
+                                // same order as listCheckDepts. If it holds fewer entries than an
+                                // unticked position needs, this throws and lands in the general
                                 // catch below.
-                                for (int iDeleteDept = 0; iDeleteDept < _counterDeptName; iDeleteDept++)
+                                for (int iDeleteDept = 0; iDeleteDept < listCheckDepts.Items.Count; iDeleteDept++)
                                 {
-                                    dept_core.DeleteBasedOnID(mainDept[iDeleteDept].departmentID);
+                                    if (listCheckDepts.GetItemChecked(iDeleteDept) == false)
+                                    {
+                                        dept_core.DeleteBasedOnID(mainDept[iDeleteDept].departmentID);
+                                    }
                                 }
                             }
 
@@ -375,9 +383,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                         {
                             // This block also runs when either catch returns early, so the log
                             // copy is attempted after a failure as well. Directory.CreateDirectory
-                            // is given the full .ldf path, so a folder with that name is created
-                            // before the file is copied.
-                            Directory.CreateDirectory(_logPathSave);
+                            // is given the folder of the .ldf path, so that folder exists before
+                            // the file is copied.
+                            Directory.CreateDirectory(Path.GetDirectoryName(_logPathSave));
                             file_core.Copy(_logPath, _logPathSave);
                         }
                         #endregion
@@ -635,7 +643,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             List<MainVendorTable> _currentVendors = vendor_core.LoadIntoListExclusively();
             List<MainVendorTable> _mainVendorExport = file_core.LoadIntoListmainVendorsExport(txtFile.Text + "\\" + "BusinessData.mdf");
-            var _companySelectedVendors = _mainVendorExport.Where(item => listCheckMainVendors.CheckedItems.Cast<object>().Select(i => i.ToString()).Contains(item.vendorID)).ToList();
+            var _companySelectedVendors = _mainVendorExport.Where(item => listCheckMainVendors.CheckedItems.Cast<object>().Select(i => i.ToString()).Contains(item.vendorID) || listCheckMainVendors.CheckedItems.Cast<object>().Select(i => i.ToString()).Contains(item.vendorName)).ToList();
             var _companySelectedVendors2 = _mainVendorExport.Where(item => listCheckMainVendors.CheckedItems.Cast<object>().Select(i => i.ToString()).Contains(item.vendorName)).ToList();
 
             var notExistingVendor = _companySelectedVendors.Where(p => !_currentVendors.Any(pc => pc.vendorID == p.vendorID)).ToList();
