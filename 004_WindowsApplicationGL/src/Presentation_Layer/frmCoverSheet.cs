@@ -44,8 +44,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                cs = initCoverSheetDefaultValues();
+                WindowsApplication_GL.Business_Layer.CoverSheetTable defaults = initCoverSheetDefaultValues();
                 cs = coverSheetFillInfo();
+                cs.coverSheetTitle = defaults.coverSheetTitle;
+                cs.reportDate = defaults.reportDate;
             }
 
             return cs;
