@@ -41,7 +41,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             reportSelectedIndex = indexToReport;
 
             // Bank Reconciliation
-            if (reportSelectedIndex == 10)
+            if (reportSelectedIndex == (int)ReportOptions.ReportChoice.BankReconcilation)
             {
                 btnPreview.Enabled = false;
                 txtTitle.Enabled = false;
@@ -296,12 +296,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             reportOptions.startDate = DateTime.Now;
             reportOptions.endDate = DateTime.Now;
 
-            // These case numbers are the preview's own numbering. They are not the ReportChoice
-            // IDs listed in CreateAListOfGLCustomReportInfo. Any other value matches no case and
-            // does nothing.
+            // These case numbers are the ReportChoice IDs listed in CreateAListOfGLCustomReportInfo.
+            // Any other value matches no case and does nothing.
             switch (reportSelectedIndex)
             {
-                case 0:
+                case (int)ReportOptions.ReportChoice.IncomeStatement:
                     // idDept 0 is passed the same way in every case.
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "IncomeStatement";
@@ -310,7 +309,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 1:
+                case (int)ReportOptions.ReportChoice.ComparativeIncomeStatement:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "ComparativeIncomeStatement";
 
@@ -318,7 +317,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 2:
+                case (int)ReportOptions.ReportChoice.BudgetComparativeIncomeStatement:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "BudgetComparativeIncomeStatement";
 
@@ -326,7 +325,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 3:
+                case (int)ReportOptions.ReportChoice.Month12:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "5Years";
 
@@ -334,7 +333,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 4:
+                case (int)ReportOptions.ReportChoice.BalanceSheet:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "BalanceSheet";
 
@@ -342,7 +341,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 5:
+                case (int)ReportOptions.ReportChoice.BalanceSheetComparative:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "BalanceSheetComparative";
 
@@ -350,7 +349,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 6:
+                case (int)ReportOptions.ReportChoice.CashFlowStatement:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "CashFlowStatement";
 
@@ -358,7 +357,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 7:
+                case (int)ReportOptions.ReportChoice.CashFlowStatementComparative:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "CashFlowStatementComparative";
 
@@ -366,7 +365,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 8:
+                case (int)ReportOptions.ReportChoice.ChartOfAccounts:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "ChartOfAccounts";
 
@@ -374,7 +373,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 9:
+                case (int)ReportOptions.ReportChoice.GLActivityReport:
                     reportOptions.idDept = 0;
                     reportOptions.optionsChosen = "GLActivityReport";
 
@@ -382,7 +381,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     break;
 
-                case 10:
+                case (int)ReportOptions.ReportChoice.BankReconcilation:
 
                     break;
             }
