@@ -182,6 +182,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void GLEntriesHandler()
         {
             this.glLedgerLogEntries.Clear();
+            this.departmentLogEntries.Clear();
             errorsFoundCrucial = false;
             // The blank line and the header make two lines, so a count of 2 later means no ledger
             // entry was flagged.
@@ -328,8 +329,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     }
                 }
             }
-            // A ledger's lines go to the log only when more than one detail was flagged for it.
-            if (deptEntry.Count > 1)
+            // A ledger's lines go to the log when at least one detail was flagged for it.
+            if (deptEntry.Count > 0)
             {
                 departmentLogEntries.Add(ledgerInfo);
                 departmentLogEntries.AddRange(deptEntry);
@@ -365,8 +366,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                             }
                             else
                             {
-                                tmpCredit = @" //A/R - Debit - A/C : " + GetAccountId(ledgerDetail.idAccount) + @" should be Debit with Department " + GetDeptId(idDept) + @".";
+                                tmpCredit = @" //A/R - Credit - A/C : " + GetAccountId(ledgerDetail.idAccount) + @" should be Credit with Department " + GetDeptId(idDept) + @".";
                                 entryFound = true;
+                                errorsFound = true;
                             }
                             // The change is saved per detail as it is found, not at the end of the
                             // run.
@@ -384,9 +386,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                     if (tmpCredit != string.Empty)
                         this.fixedAssetsLogEntries.Add(tmpCredit);
                 }
-                // entryFound is reset for each ledger entry, but tmpDebit and tmpCredit keep their
-                // last values between entries.
+                // entryFound, tmpDebit and tmpCredit are reset for each ledger entry.
                 entryFound = false;
+                tmpDebit = string.Empty;
+                tmpCredit = string.Empty;
             }
         }
 
@@ -428,7 +431,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void backgroundWorker1_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
         {
-            lblCompleted.Text = "Completed";
+            if (e.Error != null)
+            {
+                lblCompleted.Text = "Failed";
+                MessageBox.Show(e.Error.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
+            }
+            else
+                lblCompleted.Text = "Completed";
             btnClose.Focus();
         }
     }
