@@ -192,17 +192,17 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Splitting on '\n' and appending each piece with "\n" adds one extra trailing newline
-        /// whenever the text already ends in '\n'. Example: "a\nb\n" splits into "a", "b", "" and
-        /// is displayed as "a\nb\n\n".
+        /// Line breaks are normalised to '\n', split, and rejoined with "\r\n" so the multiline
+        /// TextBox shows them. Example: "a\nb\n" splits into "a", "b", "" and is displayed as
+        /// "a\r\nb\r\n".
         /// </summary>
         private void displaydisclaimerLetter(DisclaimerLetter dl)
         {
             // A null paragraph, for example from an XML file without that element, throws here.
-            string[] x = dl.paragraph.Split('\n');
-            foreach (string p in x)
+            string[] x = dl.paragraph.Replace("\r\n", "\n").Split('\n');
+            for (int i = 0; i < x.Length; i++)
             {
-                txtEditor.AppendText(p + "\n");
+                txtEditor.AppendText(x[i] + (i < x.Length - 1 ? "\r\n" : ""));
             }
         }
 
