@@ -556,9 +556,11 @@ public class frmErrorPreImportGL : C1RibbonForm
     int num = 1;
     foreach (RoaOldTable oldRoaEntry in this.oldRoaEntries)
     {
-      // Every grid value is copied back before any check. An empty or non-numeric cell makes
-      // float.Parse throw, and parsing uses the current culture.
-      oldRoaEntry.hAcctNum = float.Parse(this.grdROA[num, 1].ToString());
+      // Every grid value is copied back before any check. An empty or non-numeric cell is read
+      // as zero, which the zero check then reports, and parsing uses the current culture.
+      float value;
+      float.TryParse(Convert.ToString(this.grdROA[num, 1]), out value);
+      oldRoaEntry.hAcctNum = value;
       ++num;
     }
     // Old red marks are cleared first so only the error found in this pass stays coloured.
