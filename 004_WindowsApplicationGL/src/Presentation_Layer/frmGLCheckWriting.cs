@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.Drawing;
 using System.Windows.Forms;
 using System.Linq;
+using System.Globalization;
 using WindowsApplication_GL.Business_Layer;
 using WindowsApplication_GL.Presentation_Layer;
 using WELSANOR;
@@ -306,12 +307,11 @@ namespace WindowsApplication_GL.Presentation_Layer
                 ledgerEntries = ledgerEntries.OrderBy(i => i.entryDate).ToList();
             }
 
-            // An empty result clears the grid. Filling only adds rows, so it never shrinks a grid
-            // that holds more rows than the new list.
+            // The grid is cleared before every fill. Filling only adds rows, so it never shrinks a
+            // grid that holds more rows than the new list.
+            deleteRowsFromGrid();
             if (ledgerEntries.Count > 0)
                 fillGrdGLCheckingAccount(ledgerEntries);
-            else
-                deleteRowsFromGrid();
         }
 
         public long getMainCheckRegisterId(long idLedger)
@@ -1035,7 +1035,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // The amount is parsed back from the grid text, so the format of that text must be
                 // accepted by decimal.Parse under the current culture.
                 decimal amt = decimal.Parse(check.amountPaid);
-                check.payAmountInWords = digitsToWords(amt.ToString());
+                check.payAmountInWords = digitsToWords(amt.ToString("0.00", CultureInfo.InvariantCulture));
 
                 // Formats 0, 2, 4, 6, 9 and 11 print five distribution lines. All other formats
                 // print only the first debit account.
