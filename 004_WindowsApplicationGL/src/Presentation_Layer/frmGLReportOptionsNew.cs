@@ -509,7 +509,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             if (e.KeyChar == (char)System.Windows.Forms.Keys.Enter)
             {
-                setEndOfMonthDate();
+                if (dateStarting.Text != String.Empty)
+                    setEndOfMonthDate();
                 System.Windows.Forms.SendKeys.Send("{TAB}");
                 e.Handled = true;
             }
@@ -535,11 +536,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (account.Equals(string.Empty)) return true;
 
             // The typed text is compared numerically against accountNumber, so "1000" and "1000.0"
-            // find the same account. Text that is not a number makes float.Parse throw
-            // FormatException.
+            // find the same account. Text that is not a number is treated as not found.
+            float number;
+            if (!float.TryParse(account, out number)) return false;
             ChartOfAccountsTable acct = coas.Find
                 (delegate (ChartOfAccountsTable i)
-                { return i.accountNumber == float.Parse(account); });
+                { return i.accountNumber == number; });
 
             if (acct == null) return false;
             else return true;
