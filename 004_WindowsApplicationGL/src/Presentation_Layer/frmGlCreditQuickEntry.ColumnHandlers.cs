@@ -232,13 +232,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (grd[i, "Amount"] != null)
                 {
-                    // Formula cells are reduced the same way as formatValidInput, and the
-                    // remaining text is passed straight to Convert.ToDecimal, which throws for
-                    // anything not plainly numeric.
+                    // Formula cells that were never evaluated count as zero; other text is passed
+                    // straight to Convert.ToDecimal, which throws for anything not plainly
+                    // numeric.
                     if (grd[i, "Amount"].ToString().Contains("="))
                     {
                         var rowAmount = grd[i, "Amount"].ToString();
-                        txtAmount = "=" + rowAmount.Split('(', ')')[1];
+                        txtAmount = parseForValidInput(rowAmount);
                     }
                     else
                         txtAmount = grd[i, "Amount"].ToString();
@@ -283,10 +283,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (txtAmount != "" && txtAmount != "=")
                 {
-                    txtAmount = formatValidInput(txtAmount);
                     object sum;
                     try
                     {
+                        txtAmount = formatValidInput(txtAmount);
                         // DataTable.Compute evaluates the amount text as a data expression, so
                         // both plain numbers and arithmetic such as "10+20*2" are accepted; any
                         // expression it rejects lands in the catch below.
