@@ -332,13 +332,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                // Without a "D" detail the account, amount and department cells are blanked, but
-                // the account id in column 1 and the department id in column 9 keep their old
-                // values.
+                // Without a "D" detail the account, amount and department cells are blanked, and
+                // the account id in column 1 and the department id in column 9 are cleared.
                 grdCredit[grdCredit.Row, 2] = string.Empty;
                 grdCredit[grdCredit.Row, 3] = string.Empty;
                 grdCredit[grdCredit.Row, 8] = string.Empty;
                 grdCredit[grdCredit.Row, 4] = string.Empty;
+                grdCredit[grdCredit.Row, 1] = null;
+                grdCredit[grdCredit.Row, 9] = null;
             }
         }
 
