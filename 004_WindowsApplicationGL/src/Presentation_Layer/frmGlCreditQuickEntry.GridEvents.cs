@@ -145,10 +145,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 						// auto increment and put in the cell
 						if(grd.Row > 1)
 						{
-							// The next item number is taken from the largest Check# in the grid,
-							// not from the Item column. When no row has a check number yet, the
-							// cursor stays in Item for manual entry.
-							int itemnumber = FindLargestCheckNumber();
+							// The next item number is taken from the largest Item in the grid.
+							// When no row has an item number yet, the cursor stays in Item for
+							// manual entry.
+							int itemnumber = FindLargestItemNumber();
 							if(itemnumber == 0)
 							{
 								grd.Select(grd.Row, grd.Cols["Item"].Index);
