@@ -318,11 +318,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             grd[grd.Row, "CheckNoColumn"] = (System.String)grd.GetData(grd.Row - 1, "CheckNoColumn");
             grd[grd.Row, "CheckNumber"] = (System.String)grd.GetData(grd.Row - 1, "CheckNumber");
             grd[grd.Row, "Description"] = (System.String)grd.GetData(grd.Row - 1, "Description");
-            // Amount is copied only when the current cell already holds a value; an empty Amount
-            // stays empty. The cast expects the previous row to hold an Int64 there, and a null
-            // there makes the cast throw.
-            if (grd[grd.Row, "Amount"] != null)
-                grd[grd.Row, "Amount"] = (global::System.Int64)grd.GetData(grd.Row - 1, "Amount");
+            // Amount is copied only when the previous row holds a value there; an empty Amount
+            // on the previous row leaves the current cell as it is. The cell holds the amount's
+            // text, which is copied as it is.
+            if (grd[grd.Row - 1, "Amount"] != null)
+                grd[grd.Row, "Amount"] = grd.GetData(grd.Row - 1, "Amount");
             grd.Select(grd.Row, grd.Cols["Amount"].Index);
         }
 
@@ -377,8 +377,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 grd[grd.Row, "invNo"] = (System.String)grd.GetData(rowIdx, "invNo");
                 grd[grd.Row, "vendorDescription"] = (System.String)grd.GetData(rowIdx, "vendorDescription");
-                if (grd[grd.Row, "Amount"] != null)
-                    grd[grd.Row, "Amount"] = (global::System.Int64)grd.GetData(rowIdx, "Amount");
+                if (grd[rowIdx, "Amount"] != null)
+                    grd[grd.Row, "Amount"] = grd.GetData(rowIdx, "Amount");
+                setTotalAmount(grd);
 
                 grd.Select(grd.Row, grd.Cols["Amount"].Index);
                 return;
