@@ -87,9 +87,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             //Do not use string.Format here use ToString
             string result = string.Empty;
             // Relies on decimal keeping the scale it was parsed with: 5.25m and 5.00m print with a
-            // point, a typed 525 prints without one. Invariant culture is not used, so a culture
-            // whose decimal separator is a comma never takes the first branch.
-            string workAmount = amount.ToString();
+            // point, a typed 525 prints without one. Invariant culture is used, so the point is
+            // found whatever the current culture's decimal separator is.
+            string workAmount = amount.ToString(System.Globalization.CultureInfo.InvariantCulture);
             decimal dAmount = 0;
 
             if (workAmount.Contains("."))
