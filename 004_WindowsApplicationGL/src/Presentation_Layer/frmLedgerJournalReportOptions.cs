@@ -635,10 +635,10 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             JournalTable j = null;
 
-            j = journals.Find(x => x.journalID == cmbJournal.Text);
+            j = journals.Find(x => x.journalName == cmbJournal.Text);
             if (j != null)
             {
-                cmbJournal.Text = j.journalID;
+                cmbJournal.Text = j.journalName;
             }
             else
             {
