@@ -609,12 +609,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             this.dateMonthEnding.Calendar.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2007Blue;
             this.dateMonthEnding.CustomFormat = "MMMM yyyy";
             this.dateMonthEnding.DisplayFormat.CustomFormat = "Y" +
-                "yyyy-mm-dd";
+                "yyyy-MM-dd";
             this.dateMonthEnding.DisplayFormat.EmptyAsNull = true;
             this.dateMonthEnding.DisplayFormat.FormatType = C1.Win.C1Input.FormatTypeEnum.CustomFormat;
             this.dateMonthEnding.DisplayFormat.Inherit = ((C1.Win.C1Input.FormatInfoInheritFlags)(((C1.Win.C1Input.FormatInfoInheritFlags.NullText | C1.Win.C1Input.FormatInfoInheritFlags.TrimStart)
                         | C1.Win.C1Input.FormatInfoInheritFlags.TrimEnd)));
-            this.dateMonthEnding.EditFormat.CustomFormat = "yyyy-mm-dd";
+            this.dateMonthEnding.EditFormat.CustomFormat = "yyyy-MM-dd";
             this.dateMonthEnding.EditFormat.EmptyAsNull = true;
             this.dateMonthEnding.EditFormat.FormatType = C1.Win.C1Input.FormatTypeEnum.CustomFormat;
             this.dateMonthEnding.EditFormat.Inherit = ((C1.Win.C1Input.FormatInfoInheritFlags)(((C1.Win.C1Input.FormatInfoInheritFlags.NullText | C1.Win.C1Input.FormatInfoInheritFlags.TrimStart)
