@@ -445,9 +445,10 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             if (e.KeyChar == '\r')
             {
-                // The list is rebuilt here, which also resets SelectedIndex to 0 before the text
-                // is checked.
+                // The list is rebuilt here; the typed text is put back before it is checked.
+                string typedText = cmbDept.Text;
                 initCmbDept();
+                cmbDept.Text = typedText;
                 
                 if (depts.Count != 0)
                 {
