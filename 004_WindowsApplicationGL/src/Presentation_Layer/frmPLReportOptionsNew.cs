@@ -306,12 +306,12 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void dateStarting_KeyPress(object sender, KeyPressEventArgs e)
         {
-            // Enter also fills in the month-end date. The key is marked handled so the simulated
-            // Enter is the only one processed.
+            // Enter also fills in the month-end date. The key is marked handled and Tab moves
+            // focus on.
             if (e.KeyChar == '\r')
             {
                 setEndOfMonthDate();
-                System.Windows.Forms.SendKeys.Send("{ENTER}");
+                System.Windows.Forms.SendKeys.Send("{TAB}");
                 e.Handled = true;
             }
         }
@@ -433,7 +433,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 userOptions.idDept = -2;
             }
-            else if (cmbDept.Text == "All Departments")
+            else if (cmbDept.Text == "All Departments" || cmbDept.Text == "             ")
             {
                 userOptions.idDept = -1;
             }
