@@ -123,9 +123,8 @@ namespace WindowsApplication_GL.Presentation_Layer {
             // throw.
             long idRecurringEntry = long.Parse(grdPost[row, "id"].ToString());
             GLRecurringEntriesTable recurringEntry = glc.populateGLRecurringEntries(idRecurringEntry);
-            // The entry date comes from the grid's "date" cell, which fillGrd filled from the
-            // stored entry. The date to post is not used here.
-            recurringEntry.entryDate = Convert.ToDateTime(grdPost[row, "date"].ToString());
+            // The entry date is the date to post chosen by the user.
+            recurringEntry.entryDate = (DateTime)dateToPost.Value;
 
             recurringEntry.checkNumber = grdPost[row, "checkNumber"].ToString();
             recurringEntry.id = long.Parse(grdPost[row, "id"].ToString());
@@ -188,10 +187,10 @@ namespace WindowsApplication_GL.Presentation_Layer {
                     // after the close month. For a close date of 2013-06-30 the month is 7 and the
                     // start is 2012-07-01.
                     int testMonth = glYearEndClose.date.Value.Month + 1;
-                    // A December close date gives month 13, which wraps to January. 2013-12-31
-                    // then gives a period start of 2012-01-01.
+                    // A December close date gives month 13, which wraps to January of the next
+                    // year. 2013-12-31 then gives a period start of 2013-01-01.
                     if (testMonth == 13) testMonth = 1;
-                    DateTime? firstDayOfPeriodEnd = new DateTime(glYearEndClose.date.Value.Year - 1
+                    DateTime? firstDayOfPeriodEnd = new DateTime(glYearEndClose.date.Value.Year - (testMonth == 1 ? 0 : 1)
                                                                 , testMonth
                                                                 , 1);
 
@@ -204,7 +203,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
                     // This is used only in the warning text. 2013-06-30 gives 2012-06-30.
                     DateTime? periodEndDate = new DateTime(glYearEndClose.date.Value.Year-1
                                                             , glYearEndClose.date.Value.Month
-                                                            , glYearEndClose.date.Value.Day);
+                                                            , Math.Min(glYearEndClose.date.Value.Day, DateTime.DaysInMonth(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month)));
 
                     // Any date before the period start triggers the warning. Answering Yes still
                     // posts, so the warning never blocks by itself.
