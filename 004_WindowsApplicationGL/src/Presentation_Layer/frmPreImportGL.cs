@@ -238,8 +238,11 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void clickHandler(int rowSel)
         {
             // Column 1 of the group grid holds the header account, and it is compared as text with
-            // the tree's first column; a row with no data makes ToString throw.
-            string currentHLHeader = grdROA.GetData(rowSel, 1).ToString();
+            // the tree's first column; a row with no data is ignored.
+            object headerData = grdROA.GetData(rowSel, 1);
+            if (headerData == null)
+                return;
+            string currentHLHeader = headerData.ToString();
             int ithRow = 0;
             // Starts at row 1 to skip the fixed header row and stops before the last row, so the
             // last tree row is never matched; with no match ithRow stays 0 and the header row
