@@ -75,7 +75,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             strReportFileName = "C1_2NoAnal.xml";
             reportName = "AccountActivityReport";
-            accountsReportFileXml = reportPath + strReportFileName + "3.3.0";
+            accountsReportFileXml = reportPath + strReportFileName;
             createTheReport(reportName, accountsReportFileXml, builDataForAccountActivityReport(options));
 
         }
