@@ -82,7 +82,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             reportName = "AccountActivity";
 
             reportFileXml = reportPath + reportFilename + ".xml";
-            accountActivityEntries = accountActivityEntriesALL;
+            accountActivityEntries = accountActivityEntries.FindAll(i => i.idDept != 0);
             List<ReportAccountActivityTable> dataForReport = new List<ReportAccountActivityTable>();
             dataForReport.AddRange(builDataForAccountActivityReport(options));
             // The combined section ends with a page break before the first department section;
@@ -220,10 +220,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             string dateAndTime = DateTime.Now.ToShortDateString() + "    " + DateTime.Now.ToLongTimeString();
             List<ReportAccountActivityTable> dataForReport = new List<ReportAccountActivityTable>();
 
-	        // Steps one calendar month at a time from startDate; with start Jan 31 the next dates
-	        // are Feb 28 (or 29) then Mar 28, and the loop stops once the date passes endDate, so
-	        // a final partial month can be skipped when its day is below startDate's.
-	        for (DateTime dt = (DateTime)options.startDate; dt <= options.endDate; dt = dt.AddMonths(1))
+	        // Steps one calendar month at a time from the first day of startDate's month, and the
+	        // loop stops once the date passes endDate, so endDate's month is always included.
+	        for (DateTime dt = new DateTime(((DateTime)options.startDate).Year, ((DateTime)options.startDate).Month, 1); dt <= options.endDate; dt = dt.AddMonths(1))
             {
                 List<ReportAccountActivityTable> aeArr = accountEntriesForMonth(dt, accountActivityEntries);
                 if (aeArr.Count > 0)
