@@ -258,6 +258,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                     reportFileName = EnumReportPaths.PATH_BS_DETAIL;
                     reportPath = this.reportPath + reportFileName + EnumReportFileNames.BS_DETAILED;
  
+                    masterEntries = masterEntriesALL;
+                    recordsForBSReport = recordsForBSReportALL;
+
                     List<ReportBSTable> dataForReports = new List<ReportBSTable>();
                     dataForReports.AddRange(buildDataForBSReport(options));
                    
