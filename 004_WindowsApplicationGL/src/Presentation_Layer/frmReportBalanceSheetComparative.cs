@@ -238,7 +238,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 accounts[index].col3DateHeaderStr = options.startDate.Value.ToShortDateString();
                 accounts[index].col3AccountAmount = accountEntries.FindAll(i => i.accountNumber == accounts[index].accountNumber).Sum(i => i.debitAmount + i.creditAmount);
-                accounts[index].col3AccountAmount = accounts[index].col3AccountAmount + getOpeningBalance(accounts[index].idCOA, options.startDate.Value.Year);
+                accounts[index].col3AccountAmount = accounts[index].col3AccountAmount + getOpeningBalancesFromMaster(accounts[index].idCOA, options.startDate.Value.Year, options.idDept);
                 accounts[index].col3AccountAmount = (decimal)options.signChange * accounts[index].col3AccountAmount;
             }
 
@@ -1310,20 +1310,20 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // strings unless they are cleared below.
                 if (e.accountType != GLGlobalVariables.blankLine)
                 {
-                    if (e.accountType != GLGlobalVariables.headerGroup)
+                    if (e.accountType != GLGlobalVariables.headerGroup && e.col1AccountAmountStr != "__________")
                     {
                         e.col1AccountAmountStr = formatAmount(e.col1AccountAmount);
                         e.col2AccountAmountStr = formatAmount(e.col2AccountAmount);
                         e.col3AccountAmountStr = formatAmount(e.col3AccountAmount);
                     }
 
-                    // Rows typed subTotal print no amounts from this step, and headings never
+                    // Underline rows typed subTotal keep their rule, and headings never
                     // print amounts.
-                    if (e.accountType == GLGlobalVariables.subTotal)
+                    if (e.accountType == GLGlobalVariables.subTotal && e.col1AccountAmountStr == "__________")
                     {
-                        e.col1AccountAmountStr = string.Empty;
-                        e.col2AccountAmountStr = string.Empty;
-                        e.col3AccountAmountStr = string.Empty;
+                        e.col1AccountAmountStr = "__________";
+                        e.col2AccountAmountStr = "__________";
+                        e.col3AccountAmountStr = "__________";
                     }
                     else if (e.accountType == GLGlobalVariables.GLAccountHeader)
                     {
@@ -1691,19 +1691,19 @@ namespace WindowsApplication_GL.Presentation_Layer
             string reportDescription = string.Empty;
             string[] s = null;
 
-            getRecordsForBSReport(options);
-
-            // Getting all the records for all the departments
-            masterEntries = masterEntriesALL;
-            allDataEntries = allDataEntriesALL;
-            allNetProfitOrLossEntries = allNetProfitOrLossEntriesALL;
-
             // Only for this report, we need to know if the system has been used for 3 years from now to obtain certain values.
             // Must be called first.
             s = options.optionsChosen.Split(new char[] { '|' }, StringSplitOptions.None);
             var tempFullName = s.FirstOrDefault(i => i.Contains(GLGlobalVariables.balanceSheetComparativeFullName));
             if (tempFullName != null)
                 include3rdYear = true;
+
+            getRecordsForBSReport(options);
+
+            // Getting all the records for all the departments
+            masterEntries = masterEntriesALL;
+            allDataEntries = allDataEntriesALL;
+            allNetProfitOrLossEntries = allNetProfitOrLossEntriesALL;
 
             foreach (string chosen in s)
             {
@@ -1801,8 +1801,6 @@ namespace WindowsApplication_GL.Presentation_Layer
             string reportFile = string.Empty;
             string reportDescription = string.Empty;
 
-            getRecordsForBSReport(options);
-
             var s = options.optionsChosen.Split(new char[] { '|' }, StringSplitOptions.None);
 
             // Only for this report, we need to know if the system has been used for 3 years from now to obtain certain values.
@@ -1810,6 +1808,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             var tempFullName = s.FirstOrDefault(i => i.Contains(GLGlobalVariables.balanceSheetComparativeFullName));
             if (tempFullName != null)
                 include3rdYear = true;
+
+            getRecordsForBSReport(options);
 
             foreach (string i in s)
             {
