@@ -281,7 +281,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private decimal getOpeningBalance(long idCoa, int year)
         {
             // This takes the first master row for the account and year whatever its department.
-            // The third-year column uses it instead of the department-aware lookup.
+            // The report columns use the department-aware lookup instead.
             GLMasterTable master = masterEntries.Find(i => i.idChartOfAccounts == idCoa && i.beginningYear == year);
             if (master != null)
                 return master.openingBalance;
@@ -345,7 +345,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 accounts[index].col3DateHeaderStr = options.startDate.Value.ToShortDateString();
                 accounts[index].col3AccountAmount = temp.FindAll(i => i.accountNumber == accounts[index].accountNumber).Sum(i => i.debitAmount + i.creditAmount);
-                accounts[index].col3AccountAmount += getOpeningBalance(accounts[index].idCOA, options.startDate.Value.Year);
+                accounts[index].col3AccountAmount += getOpeningBalancesFromMaster(accounts[index].idCOA, options.startDate.Value.Year, options.idDept);
                 accounts[index].col3AccountAmount = options.signChange * accounts[index].col3AccountAmount;
             }
 
@@ -448,17 +448,16 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             decimal openingBalance = 0;
             // This sums the profit-and-loss opening balances for the year. Its upper bound is
-            // group 11's headerAccount, not its totalAccount, so accounts after that header are
-            // left out.
-            List<ChartOfAccountsTable> currentAccounts = coas.FindAll(i => i.accountNumber >= gcoas[6].headerAccount && i.accountNumber <= gcoas[11].headerAccount);
+            // group 11's totalAccount, so every account of that group is included.
+            List<ChartOfAccountsTable> currentAccounts = coas.FindAll(i => i.accountNumber >= gcoas[6].headerAccount && i.accountNumber <= gcoas[11].totalAccount);
             col1DateHeaderStr = options.endDate.Value.ToShortDateString();
 
             if (netProfitOrLoss != null)
             {
                 for (int i = 0; i < currentAccounts.Count(); i++)
                 {
-                    // The beginning inventory account is skipped here and for the prior year, but
-                    // not in the third-year loop below.
+                    // The beginning inventory account is skipped here, for the prior year and in
+                    // the third-year loop below.
                     if (currentAccounts[i].id != beginningInventory)
                         openingBalance += getOpeningBalancesFromMaster(currentAccounts[i].id, options.endDate.Value.Year);
                 }
@@ -507,7 +506,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     for (int i = 0; i < currentAccounts.Count(); i++)
                     {
-                        openingBalance += getOpeningBalancesFromMaster(currentAccounts[i].id, options.endDate.Value.Year);
+                        if (currentAccounts[i].id != beginningInventory)
+                            openingBalance += getOpeningBalancesFromMaster(currentAccounts[i].id, options.endDate.Value.Year);
                     }
 
                     openingBalance = options.signChange * openingBalance;
@@ -629,7 +629,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     ledger[0].col1AccountTotalStr = string.Empty;
 
                 // Removes all empty entries.
-                ledger.RemoveAll(i => i.col1AccountTotal == 0 && i.accountType != "Heading");
+                ledger.RemoveAll(i => i.col1AccountTotal == 0 && i.accountType != "Ranged Account");
 
                 temp = new ReportBSComparativeTable();
                 // This row is only a display rule. Its zero total does not change the sum below.
@@ -1412,6 +1412,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             entry.col1AccountAmount = accounts.Sum(i => i.col1AccountAmount);
             entry.col2AccountAmount = accounts.Sum(i => i.col2AccountAmount);
             entry.col3AccountAmount = accounts.Sum(i => i.col3AccountAmount);
+            entry.col1AccountAmountStr = formatAmount(entry.col1AccountAmount);
+            entry.col2AccountAmountStr = formatAmount(entry.col2AccountAmount);
+            entry.col3AccountAmountStr = formatAmount(entry.col3AccountAmount);
             accounts.Add(entry);
 
             return accounts;
@@ -1641,17 +1644,16 @@ namespace WindowsApplication_GL.Presentation_Layer
             string filename = string.Empty;
             string file = string.Empty;
 
-            // These records load before include3rdYear is set from the options. The date window
-            // built there therefore only reaches a third year back if a previous run left the flag
-            // on.
-            GetRecordsForBSReport(options);
-
             string[] optionSplit = options.optionsChosen.Split('|');
 
             // the if statement here is to check for now (2014)
             string check2014 = optionSplit.FirstOrDefault(i => i.Contains("2014"));
             if (check2014 != null)
                 include3rdYear = true;
+
+            // These records load after include3rdYear is set from the options, so the date window
+            // built there reaches a third year back when it is chosen.
+            GetRecordsForBSReport(options);
 
             foreach (string o in optionSplit)
             {
@@ -1686,6 +1688,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             string filename = string.Empty;
             string file = string.Empty;
 
+            string[] optionSplit = options.optionsChosen.Split('|');
+
+            // the if statement here is to check for now (2014)
+            string check2014 = optionSplit.FirstOrDefault(i => i.Contains("2014"));
+            if (check2014 != null)
+                include3rdYear = true;
+
             GetRecordsForBSReport(options);
             // GetRecordsForBSReport fills only the *ALL lists when idDept is -2, and it has
             // already dropped every row with department 0 from them. These assignments point the
@@ -1693,13 +1702,6 @@ namespace WindowsApplication_GL.Presentation_Layer
             masterEntries = masterEntriesALL;
             allDataEntries = allDataEntriesALL;
             allNetProfitOrLossEntries = allNetProfitOrLossEntriesALL;
-
-            string[] optionSplit = options.optionsChosen.Split('|');
-
-            // the if statement here is to check for now (2014)
-            string check2014 = optionSplit.FirstOrDefault(i => i.Contains("2014"));
-            if (check2014 != null)
-                include3rdYear = true;
 
             foreach (string o in optionSplit)
             {
