@@ -742,7 +742,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     dataForCurrentGroup[0].col1AccountTotalStr = string.Empty;
 
                 // Allow only accounts with amounts which are not Zero.
-                dataForCurrentGroup.RemoveAll(i => i.col1AccountTotal == 0 && i.accountType != "TITLE-SUB-TOTAL");
+                dataForCurrentGroup.RemoveAll(i => i.col1AccountTotal == 0 && i.accountType != "TITLE-SUB-TOTAL" && i.accountType != "TITLE");
 
                 groupName = new ReportBSTable();
                 groupName.col1AccountTotalStr = "-------------";
