@@ -23,9 +23,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             int endingInventoryColumnIndex = 1;
 
             // Derived from the month numbers of both dates, e.g. start March (3), end June (6)
-            // gives 6 - (3 + 1) = 2; a one-month range in June gives -1. The same index is also
+            // gives 6 - 3 + 1 = 4; a one-month range in June gives 1. The same index is also
             // passed for the ending entry's period budget.
-            int beginningMonthIndex = options.endDate.Value.Month - (options.startDate.Value.Month + 1);
+            int beginningMonthIndex = options.endDate.Value.Month - options.startDate.Value.Month + 1;
             int endingMonthIndex = options.endDate.Value.Month;
 
             ReportOptions ytdOptions = new ReportOptions();
