@@ -346,7 +346,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             DateTime currentDate = DateTime.Now;
             // The format uses the current culture's month names. The Spanish month is supplied
             // separately through ytdAmountStr at 311.
-            coverSheetEntry.startDateStr = currentDate.ToString("dd de MMMM de yyyy");
+            coverSheetEntry.startDateStr = currentDate.ToString("dd 'de' MMMM 'de' yyyy");
             // endDate must have a value here even when company info is missing, because .Month is
             // read on it.
             coverSheetEntry.endDateEntered = options.endDate;
