@@ -251,8 +251,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 			{
 				// Reading .Value throws InvalidOperationException when startDate or endDate is
 				// null. Only the month is compared, so a range that crosses a year end, such as
-				// November to February, gives 11..2 and matches no budget row.
-				return i.month >= options.startDate.Value.Month && i.month <= options.endDate.Value.Month;
+				// November to February, matches months 11 to 12 and 1 to 2.
+				int startMonth = options.startDate.Value.Month;
+				int endMonth = options.endDate.Value.Month;
+				if (startMonth <= endMonth)
+				{
+					return i.month >= startMonth && i.month <= endMonth;
+				}
+				return i.month >= startMonth || (i.month != 0 && i.month <= endMonth);
 			}
 		}
 
