@@ -453,10 +453,15 @@ namespace WindowsApplication_GL.Presentation_Layer
                 allAccountsData = glc.populateComparativeBudgetReport(tempOptions);
             }
 
-            // The every-department run loads the budget by calendar year even when the business
-            // year does not end in December.
+            // The budget is loaded by calendar year when the business year ends in December, and
+            // by the financial-year date range otherwise.
             if (options.idDept == -1)
-                budgetEntriesALL = glc.populateBudget(options.endDate.Value.Year);
+            {
+                if (glSetUp.businessYearEnd.Equals("Dec"))
+                    budgetEntriesALL = glc.populateBudget(options.endDate.Value.Year);
+                else
+                    budgetEntriesALL = glc.PopulateBudget(tempOptions.startDate.Value, tempOptions.endDate.Value);
+            }
             else
             {
                 if (glSetUp.businessYearEnd.Equals("Dec"))
@@ -559,8 +564,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         decimal setGLAmounts(ChartOfAccountsTable acct, List<ReportBudgetComparativeTable> acctEntries, ReportOptions options)
         {
             decimal temp = glEntries(acct, acctEntries);
-            // The opening balance is taken for the year of the start date. In a non-December
-            // business year that can be the calendar year before the end date.
+            // The opening balance is taken for the year of the start date, as in
+            // consolidateMasterEntries.
             temp += getOpeningBalancesFromMaster(acct.id, options.startDate.Value.Year, options.idDept);
 
             return temp;
@@ -611,9 +616,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             foreach (ChartOfAccountsTable tempAcct in tempAccts)
             {
-                // This uses the end date's year, unlike setGLAmounts, which uses the start date's
-                // year.
-                openingBalanceCombined += getOpeningBalancesFromMaster(tempAcct.id, options.endDate.Value.Year, options.idDept);
+                // This uses the start date's year, as setGLAmounts does.
+                openingBalanceCombined += getOpeningBalancesFromMaster(tempAcct.id, options.startDate.Value.Year, options.idDept);
             }
 
             return openingBalanceCombined;
