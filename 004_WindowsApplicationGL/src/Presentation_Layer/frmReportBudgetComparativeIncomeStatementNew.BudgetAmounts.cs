@@ -52,14 +52,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                     return entry.idCoa == idCoa && entry.type == "-3" && entry.idDept == options.idDept;
                 });
             }
-            // With a calendar year ("0"), all positive monthly amounts of the matched rows are
-            // summed, whatever the report range. Zero and negative rows are skipped here but not
-            // in the fiscal branch.
+            // With a calendar year ("0"), the positive monthly amounts of the matched rows whose
+            // From and To month fall in the report range are summed. Zero and negative rows are
+            // skipped here but not in the fiscal branch.
             if (glSetUp.businessYearEnd=="0")
             {
                 amount = entries.FindAll(delegate (BudgetTable b)
                 {
-                    return b.monthlyAmount > 0;
+                    return b.monthlyAmount > 0 && isMonthInRange(b, options);
                 }).Sum(b => b.monthlyAmount);
             }
             else
@@ -95,6 +95,17 @@ namespace WindowsApplication_GL.Presentation_Layer
             return amount;
         }
 
+
+        private bool isMonthInRange(BudgetTable b, ReportOptions options)
+        {
+            DateTime start = options.startDate.Value;
+            for (DateTime d = new DateTime(start.Year, start.Month, 1); d <= options.endDate; d = d.AddMonths(1))
+            {
+                if (b.From.Equals(d.Month) && b.To.Equals(d.Month))
+                    return true;
+            }
+            return false;
+        }
 
         #endregion
         /// <summary>
