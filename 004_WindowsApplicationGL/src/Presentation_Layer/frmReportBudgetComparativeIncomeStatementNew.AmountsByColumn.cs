@@ -22,9 +22,9 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             int currentList = 0;
             int prevList = 1;
-            // Holds endDate.Month - startDate.Month - 1 and is passed to setBudgetAmounts as the
-            // period budget column count; for a March-to-May period that is 5 - 4 = 1.
-            int totalTotalsList = options.endDate.Value.Month - (options.startDate.Value.Month + 1);
+            // Holds endDate.Month - startDate.Month + 1 and is passed to setBudgetAmounts as the
+            // period budget column count; for a March-to-May period that is 5 - 3 + 1 = 3.
+            int totalTotalsList = options.endDate.Value.Month - options.startDate.Value.Month + 1;
             // The year-to-date budget covers the months from January through the end month, so a
             // May end date gives 5.
             int ytdTotalsList = options.endDate.Value.Month;
