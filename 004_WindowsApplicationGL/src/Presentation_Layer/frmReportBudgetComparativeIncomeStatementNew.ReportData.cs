@@ -88,18 +88,18 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             for (int i = 0; i < accountEntries.Count; i++)
             {
-                // A "D" row is taken as a sub-header account; its group runs from the header
+                // An "H" row is taken as a sub-header account; its group runs from the header
                 // number to the matching total number, exclusive at both ends. Account numbers
                 // compare as strings (ordinal/culture CompareTo), so "100" sorts before "20";
                 // ranges only work when numbers share a width.
-                if (accountEntries[i].accountType == "D")
+                if (accountEntries[i].accountType == "H")
                 {
                     //Find the current sub-header account info, so we can add the range between this sub-header and matching total accounts.
 
                     GLGroupChartOfAccountsTable rangeSubHeaderAccount = subHeaders.Find(x => x.headerAccount.Equals(accountEntries[i].accountNumber));
 
                     // Find returns null when no sub-header has this account number, and the next
-                    // line then throws; every "D" row must match a subHeaders entry.
+                    // line then throws; every "H" row must match a subHeaders entry.
                     rangeEntriesList = accountEntries.FindAll(x => x.accountNumber.CompareTo(rangeSubHeaderAccount.headerAccount) > 0);
                     rangeEntriesList = rangeEntriesList.FindAll(x => x.accountNumber.CompareTo(rangeSubHeaderAccount.totalAccount) < 0);
 
