@@ -362,7 +362,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     budgetEntriesALL.RemoveAll(x => x.id == 0);
                 }
                 else
-                    budgetEntries = glc.PopulateBudget(options.startDate.Value, options.endDate.Value);
+                    budgetEntries = glc.PopulateBudget(acctOptions.startDate.Value, acctOptions.endDate.Value);
             }
             else
             {
