@@ -77,6 +77,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 statement.customerReportInfo = reportInfo;
                 statement.initData(options);
+                if (statement.glSetup.businessYearEnd == string.Empty)
+                    return new List<ReportCashFlowStamentTable>();
                 return statement.buildDataForCashFlowStatementReport(options);
             }
         }
@@ -94,7 +96,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 string[] list = options.optionsChosen.Split('|');
                 foreach (string s in list)
                 {
-                    if (s.Equals("Cash flow Statement"))
+                    if (s.Equals("Cash flow Statement") && glSetup.businessYearEnd != string.Empty)
                     {
                         reportPathFile = "RepCashFlowStatement";
                         reportName = "CashFlowStatement";
@@ -733,6 +735,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 GLSetupEndOfYearEmpty();
                 glSetup = glc.populateGLSetup();
+                if (glSetup.businessYearEnd == string.Empty)
+                    return;
             }
 
             // Cash flow rows cover the fiscal-year start through the end date. The account range
