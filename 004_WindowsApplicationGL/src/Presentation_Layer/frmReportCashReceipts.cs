@@ -92,11 +92,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             glSetUp = glc.populateGLSetup();
             // If GL Setup has no year end, the user is sent to the setup dialog and the setup is
-            // read again. If it is still empty, int.Parse further down throws.
+            // read again. If it is still empty, no data is loaded and no report is printed.
             if (glSetUp.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
                 glSetUp = glc.populateGLSetup();
+                if (glSetUp.businessYearEnd == string.Empty)
+                    return;
             }
 
 
@@ -141,6 +143,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             string reportNameXml = "reportCashReceipts";
             string reportFileXml = String.Empty;
             string holdName = String.Empty;          
+
+            if (allCashReceipts == null)
+                return;
 
             if (options.optionsChosen.Equals("CashReceiptsReport"))
             {
@@ -259,10 +264,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal currentBalanceBeforeOpeningDate = Decimal.Zero;
             decimal totalAccountTotals = Decimal.Zero;
 
-            // The opening-balance path treats "0" as a calendar year. The data-loading path in
-            // initData treats "12" that way instead, and parses "0" as month 0, which gives start
+            // The opening-balance path treats "0" and "12" as a calendar year. The data-loading
+            // path in initData treats "12" that way, and parses "0" as month 0, which gives start
             // month 1 and so the same 1 January start.
-            if (glSetUp.businessYearEnd.Equals("0"))
+            if (glSetUp.businessYearEnd.Equals("0") || glSetUp.businessYearEnd.Equals("12"))
             {
                 StartDate = new DateTime(options.startDate.Value.Year, 1, 1);
 
