@@ -104,12 +104,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             ReportOptions optionsTemp = new ReportOptions();
             glSetUp = glc.populateGLSetup();
             // The setup is read again after the dialog so a year end entered there is used. If it
-            // is still empty, the int.Parse calls below throw.
+            // is still empty, the report is built for a calendar year.
             if (glSetUp.businessYearEnd == string.Empty)
             {
                 //handles the case where glSetUp.businessYearEnd == string.Empty
                 GLSetupEndOfYearEmpty();
                 glSetUp = glc.populateGLSetup();
+                if (glSetUp.businessYearEnd == string.Empty)
+                    glSetUp.businessYearEnd = "0";
             }
             coas = glc.populateChartOfAccounts();
             masterTable = glc.populateGLMaster();
