@@ -777,8 +777,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             List<ReportChkRegisterTable> holdReportDataAll = checkRegisterEntries.FindAll(i => i.checkDate >= options.startDate && i.checkDate <= options.endDate);
 
-            // holdReportData keeps one row per ledger, but the loop below goes over
-            // holdReportDataAll.
+            // holdReportData keeps one row per ledger, and the loop below goes over it.
             List<ReportChkRegisterTable> holdReportData = holdReportDataAll.GroupBy(x => x.idLedger).Select(x => x.First()).ToList();
 
             ChartOfAccountsTable holdCoa = coas.Find(x => x.accountNumber == options.startAccountNumber);
@@ -805,7 +804,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                foreach (ReportChkRegisterTable item in holdReportDataAll)
+                foreach (ReportChkRegisterTable item in holdReportData)
                 {
                     ledgerDetails = glc.populateLedgerDetailsByIdLedger(item.idLedger);
 
