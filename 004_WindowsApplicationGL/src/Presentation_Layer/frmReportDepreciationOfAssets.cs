@@ -127,13 +127,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             zAppendTotals2.type = "Totals ";
 
             // The separator row is already in the list when these sums run; its numeric fields are
-            // left at their defaults, so the totals come only from the asset rows. Totals use one
-            // decimal ("F1"), unlike the two-decimal rows.
-            zAppendTotals2.bookValueStr = aReportEntries.Sum(i => i.bookValue).ToString("F1");
-            zAppendTotals2.monthlyDepreciationStr = aReportEntries.Sum(i => i.monthlyDepreciation).ToString("F1");
-            zAppendTotals2.accumDepreciationStr = aReportEntries.Sum(i => i.accumDepreciation).ToString("F1");
-            zAppendTotals2.currentValueStr = aReportEntries.Sum(i => i.currentValue).ToString("F1");
-            zAppendTotals2.residualValueStr = aReportEntries.Sum(i => i.residualValue).ToString("F1");
+            // left at their defaults, so the totals come only from the asset rows. Totals use the same
+            // format ("F") as the rows.
+            zAppendTotals2.bookValueStr = aReportEntries.Sum(i => i.bookValue).ToString("F");
+            zAppendTotals2.monthlyDepreciationStr = aReportEntries.Sum(i => i.monthlyDepreciation).ToString("F");
+            zAppendTotals2.accumDepreciationStr = aReportEntries.Sum(i => i.accumDepreciation).ToString("F");
+            zAppendTotals2.currentValueStr = aReportEntries.Sum(i => i.currentValue).ToString("F");
+            zAppendTotals2.residualValueStr = aReportEntries.Sum(i => i.residualValue).ToString("F");
 
             aReportEntries.Add(zAppendTotals2);
            
