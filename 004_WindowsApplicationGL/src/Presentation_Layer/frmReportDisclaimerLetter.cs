@@ -337,10 +337,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     numOfMonth = GetNumOfMonthsFiscal(glSetup.businessYearEnd, monthOfTheYearOfReportingMonth);
                 }
 
-                // The month count from 1 to 12 is written into the letter as the matching full
-                // month name from GetTheMonthInString. Any value outside 1 to 12 becomes an empty
-                // string.
-                string numOfMonthString = GetTheMonthInString(numOfMonth);
+                // The month count is written into the letter as a number.
+                string numOfMonthString = numOfMonth.ToString();
 
                 dl.paragraph = dl.paragraph.Replace(Constants.NUM_OF_MONTHS, numOfMonthString);
             }
