@@ -104,8 +104,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 
                 rptfa.debitAccount = getAccountNumber(glPrintAsset.expenseAccount);
                 rptfa.creditAccount = getAccountNumber(glPrintAsset.contraAccount);
-                // lastPosted must have a value, or .Value throws InvalidOperationException.
-                rptfa.dateLastPosted = glPrintAsset.lastPosted.Value.ToShortDateString();
+                // An asset that has never been posted prints an empty date.
+                rptfa.dateLastPosted = glPrintAsset.lastPosted.HasValue ? glPrintAsset.lastPosted.Value.ToShortDateString() : string.Empty;
 
                 rptfas.Add(rptfa);
             }
