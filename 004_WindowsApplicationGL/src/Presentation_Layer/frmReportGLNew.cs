@@ -146,12 +146,12 @@ namespace WindowsApplication_GL.Presentation_Layer {
 			glSetUp = glc.populateGLSetup();
 
 			// If the fiscal year has never been set, the setup dialog runs modally and the setup
-			// row is then read again; if the user still leaves it empty, the later int.Parse of
-			// the year end will throw.
+			// row is then read again; if the user still leaves it empty, no report is built.
 			if(glSetUp.businessYearEnd == string.Empty) {
 				GLSetupEndOfYearEmpty();
 								
 				glSetUp = glc.populateGLSetup();
+				if (glSetUp.businessYearEnd == string.Empty) return;
 			}
 
 			yearEndMonth = glc.getYearEndFromGLSetupTable();
@@ -347,7 +347,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
 		}
 
 		private void printTheReport(ReportOptions options) {
-			if (options.optionsChosen != string.Empty) {
+			if (options.optionsChosen != string.Empty && yearEndMonth != string.Empty) {
 				// With no departments, every department choice becomes 0, so the whole ledger
 				// prints as one report.
 				if (this.depts.Count == 0) options.idDept = 0;
