@@ -111,10 +111,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                     title = reportPath + reportFileName;
                     List<ReportPLTable> allPLData2 = new List<ReportPLTable>();
                     allPLData2.AddRange(buildDataForPLReport(options));
-                    // After the previous option's department loop, the working lists still hold
-                    // the last department's subset, so this company-wide block is built from that
-                    // subset rather than the full sets. The supporting-schedule options below
-                    // reload and reset the lists before building.
+                    // The working lists are reset to the full sets at the end of each option
+                    // pass, so this company-wide block is built from the full sets. The
+                    // supporting-schedule options below reload and reset the lists before building.
                     allPLData2[allPLData2.Count - 1].pageOptions = "PG";
 
                     //go thru the departments and add them
@@ -419,6 +418,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Restores the company-wide marker so the next option's first block is not scoped
                 // to the last department processed.
                 options.idDept = -1;
+                masterEntries = masterEntriesALL;
+                acctEntriesFromTo = acctEntriesFromToALL;
+                acctEntriesYTDAsOf = acctEntriesYTDAsOfALL;
             }
         }
     }
