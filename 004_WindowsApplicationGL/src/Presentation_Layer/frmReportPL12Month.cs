@@ -207,9 +207,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             allAccountsData = glc.populatePL12MonthTable(options);
 
-            // idDept 0 keeps every department's rows. Any other value, including -1, keeps only
+            // idDept 0 and -1 keep every department's rows. Any other value keeps only
             // rows whose idDept matches.
-            if (options.idDept != 0)
+            if (options.idDept != 0 && options.idDept != -1)
                 allAccountsData = allAccountsData.FindAll(i => i.idDept == options.idDept);
 
             // check if inventory needs to be added
@@ -541,10 +541,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                     ChartOfAccountsTable endInventory = glc.populateCOAbyAcctType(acctTypeEndInventory);
 
                     // The chart's own Ending Inventory line is dropped by name, because the
-                    // computed ending row replaces it. The comparison trims only the report-side
-                    // name, which carries an "Item 9: " prefix, so a match depends on how that
-                    // name is stored.
-                    costOfSalesGroup.RemoveAll(i => i.accountName.Trim() == endInventory.accountName);
+                    // computed ending row replaces it. The comparison adds the "Item 9: " prefix
+                    // that report-side names carry, and trims both sides.
+                    costOfSalesGroup.RemoveAll(i => i.accountName.Trim() == ("Item 9: " + endInventory.accountName).Trim());
 
                     // inserting into second part of the report
                     costOfSalesGroup.Insert(0, inventory[0]); // beginning inventory
@@ -642,14 +641,14 @@ namespace WindowsApplication_GL.Presentation_Layer
                 dataToReturnToCreateReport.Add(emptyTable);
             }
 
-            if (operatingExpenseGroup.Count != 0)
+            if (operatingExpenseGroup.Count != 0 || otherIncomeGroup.Count != 0 || otherExpensesGroup.Count != 0 || provisionForTaxGroup.Count != 0)
             {
                 dataToReturnToCreateReport.AddRange(operatingExpenseGroup);
                 dataToReturnToCreateReport.Add(emptyTable);
 
                 // check to see if the report should sub-total Net operating income before calculating with other income and expenses
                 // when there is no Other Income/Other Expenses
-                if (otherIncomeGroup.Count != 0 || otherExpensesGroup.Count != 0)
+                if (otherIncomeGroup.Count != 0 || otherExpensesGroup.Count != 0 || provisionForTaxGroup.Count != 0)
                 {
                     dataToReturnToCreateReport.Add(setNetOperatingIncomeTotals(glSetUp.PLSNetOperIncome));
                     dataToReturnToCreateReport.Add(emptyTable);
@@ -1145,8 +1144,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             ReportPL12MonthTable expenses = operatingExpenseGroup.Find(i => i.accountType == "T");
             ReportPL12MonthTable otherIncomeExpense = otherIncomeGroup.Find(i => i.accountType == "T");
             // The value named taxExpense comes from the other expenses group. The
-            // provision-for-tax group is not part of this figure.
+            // provision-for-tax group is subtracted separately.
             ReportPL12MonthTable taxExpense = otherExpensesGroup.Find(i => i.accountType == "T");
+            ReportPL12MonthTable provisionForTax = provisionForTaxGroup.Find(i => i.accountType == "T");
 
             if (sales == null)
                 sales = new ReportPL12MonthTable();
@@ -1163,10 +1163,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (taxExpense == null)
                 taxExpense = new ReportPL12MonthTable();
 
+            if (provisionForTax == null)
+                provisionForTax = new ReportPL12MonthTable();
+
             ReportPL12MonthTable returnValue = new ReportPL12MonthTable();
             // Example: with sales 100, cost 40, expenses 30, other income 5 and other expenses 10,
             // net income for the month is 25.
-            returnValue = sales - costOfSales - expenses + otherIncomeExpense - taxExpense;
+            returnValue = sales - costOfSales - expenses + otherIncomeExpense - taxExpense - provisionForTax;
             returnValue.accountName = totalName;
             returnValue.accountType = "F";
 
