@@ -194,13 +194,15 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Same rules as setInventoryCurrentPeriod, with both dates moved back one year.
+        /// Same rules as setInventoryCurrentPeriod, with both dates moved back one year, or two
+        /// years when twoYearsPrior is set.
         /// </summary>
         private decimal setInventoryCurrentPeriodPreviousYear(ChartOfAccountsTable inventoryInfo, ReportOptions options, decimal openingBalance, int inventoryType)
         {
             ReportOptions changeDate = new ReportOptions();
-            changeDate.startDate = options.startDate.Value.AddYears(-1);
-            changeDate.endDate = options.endDate.Value.AddYears(-1);
+            int yearsBack = twoYearsPrior ? -2 : -1;
+            changeDate.startDate = options.startDate.Value.AddYears(yearsBack);
+            changeDate.endDate = options.endDate.Value.AddYears(yearsBack);
 
             DateTime inventoryStartDate = new DateTime(changeDate.startDate.Value.Year, 1, 1);
             decimal inventory = 0;
