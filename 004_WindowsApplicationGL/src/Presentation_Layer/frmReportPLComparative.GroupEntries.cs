@@ -35,22 +35,25 @@ namespace WindowsApplication_GL.Presentation_Layer
 		private List<ReportPLComparativeTable> setTwoYearsPriorYtdEntries(ReportOptions options)
         {
             int businessYearEnd = System.Int32.Parse(glSetUp.businessYearEnd);
+			var changeDate = new ReportOptions();
             if (businessYearEnd != 12)
 			{
 
                 // These dates are computed only when the business year does not end in December,
-                // and are not used by the filter below.
+                // and bound the filter below.
                 var fromDate = GetStartOfFinancialYear(options.endDate.Value.AddYears(-1), businessYearEnd + 1);
 				var toDate = options.endDate.Value.AddYears(-1);
+				changeDate.startDate = fromDate;
+				changeDate.endDate = toDate;
 			}
-
-			var changeDate = new ReportOptions();
-
-			// The window starts on 1 January of the year before the start date and ends one year
-			// before the end date, e.g. a report from 2024-03-01 to 2024-06-30 reads 2023-01-01 to
-			// 2023-06-30.
-			changeDate.startDate = new DateTime(options.startDate.Value.Year - 1, 1, 1);
-			changeDate.endDate = options.endDate.Value.AddYears(-1);
+			else
+			{
+				// The window starts on 1 January of the year before the start date and ends one year
+				// before the end date, e.g. a report from 2024-03-01 to 2024-06-30 reads 2023-01-01 to
+				// 2023-06-30.
+				changeDate.startDate = new DateTime(options.startDate.Value.Year - 1, 1, 1);
+				changeDate.endDate = options.endDate.Value.AddYears(-1);
+			}
 
 			var twoYearsPriorYtdEntries = allAccountsData.FindAll(entry => entry.entryDate >= changeDate.startDate.Value && entry.entryDate <= changeDate.endDate.Value);
 			return twoYearsPriorYtdEntries;
