@@ -28,12 +28,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             grossProfit.ytdPerStr = formatPercentage(salesOrIncome.Sum(x => x.ytdPer) - costOfSales.Sum(x => x.ytdPer));
             grossProfit.priorYtdAmtStr = formatAmount(salesOrIncome.Sum(x => x.priorYtdAmt) - costOfSales.Sum(x => x.priorYtdAmt));
             grossProfit.priorYtdDiffAmtStr = formatAmount(salesOrIncome.Sum(x => x.priorYtdDiff) - costOfSales.Sum(x => x.priorYtdDiff));
+            grossProfit.ytdAmtStr = formatAmount(salesOrIncome.Sum(x => x.ytdAmt) - costOfSales.Sum(x => x.ytdAmt));
 
             // Only when credit-first is set do sales use the "after" fields and costs use the
             // "before" fields. Otherwise these four strings keep their default value.
             if (glSetUp.creditFirstByDefault)
             {
-                grossProfit.ytdAmtStr = formatAmount(salesOrIncome.Sum(x => x.after) - costOfSales.Sum(x => x.before));
+                grossProfit.ytdPerStr = formatPercentage(salesOrIncome.Sum(x => x.after) - costOfSales.Sum(x => x.before));
                 grossProfit.currPeriodPerStr = formatPercentage(salesOrIncome.Sum(x => x.currPerAfter) - costOfSales.Sum(x => x.currPerBefore));
                 grossProfit.priorYearCurrPerStr = formatPercentage(salesOrIncome.Sum(x => x.priorYearCurrPerAfter) - costOfSales.Sum(x => x.priorYearCurrPerBefore));
                 grossProfit.priorYtdPerStr = formatPercentage(salesOrIncome.Sum(x => x.priorYtdPerAfter) - costOfSales.Sum(x => x.priorYtdPerBefore));
