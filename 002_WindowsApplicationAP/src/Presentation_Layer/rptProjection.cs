@@ -217,9 +217,8 @@ namespace WindowsApplication_AP.Presentation_Layer
 
                 oneVendor.Add(vendorEntry);
 
-                // The vendor's invoices are collected by name, while the loop itself is keyed on
-                // vendorId.
-                var aVendor = vendors.FindAll(i => i.vendorName == vendor.vendorName);
+                // The vendor's invoices are collected by vendorId, the same key as the loop.
+                var aVendor = vendors.FindAll(i => i.vendorId == vendor.vendorId);
 
                 groupedVendor = firstInterval(aVendor, asOfDate, firstDate);
                 oneVendor.AddRange(groupedVendor);
@@ -371,7 +370,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 
                 oneVendor.Add(vendorEntry);
 
-                var aVendor = vendors.FindAll(i => i.vendorName == vendor.vendorName);
+                var aVendor = vendors.FindAll(i => i.vendorId == vendor.vendorId);
 
                 groupedVendor = firstInterval(aVendor, asOfDate, firstDate);
                 sum.amountInterval1 = groupedVendor.Sum(i => i.amountInterval1);
