@@ -63,11 +63,12 @@ namespace WindowsApplication_AP.Presentation_Layer
             // The list is sorted after de-duplication, so the combo shows names in alphabetical
             // order and the first item is the alphabetically first vendor.
             allVendors = allVendors.OrderBy(i => i.vendorName).ToList();
-            // With no vendors in the period the combo keeps no data source and its text is not
-            // set. It stays visible and empty, and its text is still what gets passed as the
-            // selected vendor.
+            // With no vendors in the period the combo is cleared, so no earlier vendor is passed
+            // as the selected vendor.
             if (allVendors.Count == 0)
             {
+                cmbVendorName.DataSource = null;
+                cmbVendorName.Text = string.Empty;
                 return;
             }
             cmbVendorName.DataSource = allVendors;
