@@ -52,7 +52,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int startMonthOfBusinessYear = Int32.Parse(glSetUp.businessYearEnd); //get the start of the business year
 
                 //reset the start date since the year end is not December
-                DateTime startDateReset = GetStartOfFinancialYear(accountOptions.endDate.Value, startMonthOfBusinessYear + 1);
+                DateTime startDateReset = GetStartOfFinancialYear(accountOptions.endDate.Value, startMonthOfBusinessYear % 12 + 1);
                 accountOptions.startDate = startDateReset;
 
                 acctEntriesYTDAsOf = glc.populatePLTable(accountOptions);
@@ -111,7 +111,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int startMonthOfBusinessYear = Int32.Parse(glSetUp.businessYearEnd); //get the start of the business year
 
                 //reset the start date since the year end is not December
-                DateTime startDateReset = GetStartOfFinancialYear(accountOptions.endDate.Value, startMonthOfBusinessYear + 1);
+                DateTime startDateReset = GetStartOfFinancialYear(accountOptions.endDate.Value, startMonthOfBusinessYear % 12 + 1);
                 accountOptions.startDate = startDateReset;
                 if (options.idDept == -1)
                     acctEntriesYTDAsOfALL = glc.populatePLTable(accountOptions);
