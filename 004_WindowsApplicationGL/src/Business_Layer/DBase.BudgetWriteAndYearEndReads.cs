@@ -117,11 +117,10 @@ namespace WindowsApplication_GL.Business_Layer
 					(float)item.AccountNumber <= endAccountNum
 					   select new ChartOfAccountsTable
 					   {
-						   // These casts throw on a null column, and the catch then returns an
-						   // empty list; only AccountType has a 0 fallback.
-						   accountActive = (bool)item.AccountActive,
-						   accountCashFlow = (short)item.AccountCashFlow,
-						   accountConsolidateThru = (float)item.AccountConsolidateThru,
+						   // A null column reads as false or 0.
+						   accountActive = (item.AccountActive == null ? false : (bool)item.AccountActive),
+						   accountCashFlow = (item.AccountCashFlow == null ? (short)0 : (short)item.AccountCashFlow),
+						   accountConsolidateThru = (item.AccountConsolidateThru == null ? 0f : (float)item.AccountConsolidateThru),
 						   accountName = item.AccountName,
 						   accountNumber = (float)item.AccountNumber,
 						   accountType = (item.AccountType == null ? 0 : (int)item.AccountType),
