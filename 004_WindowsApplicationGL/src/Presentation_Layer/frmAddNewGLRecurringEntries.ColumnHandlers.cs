@@ -235,7 +235,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             string amt = string.Empty;
             //check whether the formatted amount has a dot in it alread
-            string formatted = amount.ToString();
+            string formatted = amount.ToString(System.Globalization.CultureInfo.InvariantCulture);
             decimal result;
             // An amount whose text already holds a '.' keeps its value and is only padded to two
             // decimals, so 12.5 becomes "12.50".
