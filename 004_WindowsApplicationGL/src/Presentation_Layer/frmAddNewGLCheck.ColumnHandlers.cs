@@ -451,7 +451,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             string masked = string.Empty;
 
-            string termWithoutSymbols = amount.ToString();
+            string termWithoutSymbols = amount.ToString(System.Globalization.CultureInfo.InvariantCulture);
 
             decimal interimResult = 0;
 
