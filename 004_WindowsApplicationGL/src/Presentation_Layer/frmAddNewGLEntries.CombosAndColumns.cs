@@ -334,6 +334,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             decimal totalCr;
             totalCr = new decimal();
+            decimal debitTotal = 0;
             //get all departments from mainDepartments
             MainDepartmentsTable departmentRow;
             // Reloads the department list so the lookup sees current data; this also rebinds
@@ -349,7 +350,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     //get total credit grid amount
                     totalCr = addTotalAmount(grdCredit);
                     //compare it with the debit total amount
-                    if (totalCr == decimal.Parse(txtDebitTotalAmount.Text)) //they are equal
+                    if (decimal.TryParse(txtDebitTotalAmount.Text, out debitTotal) && totalCr == debitTotal) //they are equal
                     {
                         btnOk.Focus();
                     }
@@ -374,7 +375,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     //get total credit grid amount
                     totalCr = addTotalAmount(grdCredit);
                     //compare it with the debit total amount
-                    if (totalCr == decimal.Parse(txtDebitTotalAmount.Text)) //they are equal
+                    if (decimal.TryParse(txtDebitTotalAmount.Text, out debitTotal) && totalCr == debitTotal) //they are equal
                     {
                         btnOk.Focus();
                     }
