@@ -150,11 +150,11 @@ namespace WindowsApplication_GL.Business_Layer
                     tbCoA = new ChartOfAccountsTable();
                 {
                         tbCoA.id = dataitem.Id;
-                        // IdGroup, AccountActive and AccountNumber are read with .Value, so a null
-                        // in any of them throws. The rest of the rows are then dropped, and the
-                        // user sees the error message.
+                        // IdGroup and AccountNumber are read with .Value, so a null in either of
+                        // them throws. The rest of the rows are then dropped, and the user sees the
+                        // error message.
                         tbCoA.idGroup = dataitem.IdGroup.Value;
-                        if (!tbCoA.accountActive)
+                        if (dataitem.AccountActive.HasValue)
                             tbCoA.accountActive = dataitem.AccountActive.Value;
                         tbCoA.accountName = dataitem.AccountName;
                         // An account number such as 1234567890 becomes 1234567936 as a float, so
