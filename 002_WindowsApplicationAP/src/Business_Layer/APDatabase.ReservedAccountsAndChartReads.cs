@@ -60,13 +60,13 @@ namespace WindowsApplication_AP.Business_Layer
             try
             {
                 db = new MyDatabaseContext(connectionString);
-                // An account with no AccountType is given a reservedType of 0. The other nullable
-                // columns are cast directly.
+                // A null AccountType gives a reservedType of 0, and the other nullable columns
+                // read as false or 0.
                 chartOfAccounts = db.GL_ChartOfAccounts.Where(coa => coa.Id == id).Select(coa => new ChartOfAccounts()
                 {
-                    accountActive = (bool)coa.AccountActive,
-                    accountCashFlow = (short)coa.AccountCashFlow,
-                    accountConsolidateThru = (float)coa.AccountConsolidateThru,
+                    accountActive = (coa.AccountActive != null) ? (bool)coa.AccountActive : false,
+                    accountCashFlow = (coa.AccountCashFlow != null) ? (short)coa.AccountCashFlow : (short)0,
+                    accountConsolidateThru = (coa.AccountConsolidateThru != null) ? (float)coa.AccountConsolidateThru : 0f,
                     accountName = coa.AccountName,
                     accountNumber = (float)coa.AccountNumber,
                     id = coa.Id,
@@ -96,9 +96,9 @@ namespace WindowsApplication_AP.Business_Layer
                     .OrderBy(coa => coa.AccountNumber)
                     .Select(coa => new ChartOfAccounts()
                     {
-                        accountActive = (bool)coa.AccountActive,
-                        accountCashFlow = (short)coa.AccountCashFlow,
-                        accountConsolidateThru = (float)coa.AccountConsolidateThru,
+                        accountActive = (coa.AccountActive != null) ? (bool)coa.AccountActive : false,
+                        accountCashFlow = (coa.AccountCashFlow != null) ? (short)coa.AccountCashFlow : (short)0,
+                        accountConsolidateThru = (coa.AccountConsolidateThru != null) ? (float)coa.AccountConsolidateThru : 0f,
                         accountName = coa.AccountName,
                         accountNumber = (float)coa.AccountNumber,
                         id = coa.Id,
