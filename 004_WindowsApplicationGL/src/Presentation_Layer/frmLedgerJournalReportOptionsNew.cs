@@ -574,7 +574,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (journals.Count != 0)
                 {
                     // An empty box opens the list to pick from; typed text is matched by journal
-                    // ID.
+                    // name.
                     if (cmbJournal.Text == "")
                         cmbJournal.OpenCombo();
                     else
@@ -589,12 +589,12 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void cmbJournalHandler()
         {
             JournalTable jTable = null;
-            // The match is on journalID and is case-sensitive; on a miss the text is cleared so a
-            // bad code cannot stay in the box.
-            jTable = journals.Find(i => i.journalID == this.cmbJournal.Text);
+            // The match is on journalName and is case-sensitive; on a miss the text is cleared so a
+            // bad name cannot stay in the box.
+            jTable = journals.Find(i => i.journalName == this.cmbJournal.Text);
             if (jTable != null)
             {
-                cmbJournal.Text = jTable.journalID;
+                cmbJournal.Text = jTable.journalName;
             }
             else
             {
