@@ -365,11 +365,11 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int month = glYearEndClose.date.Value.Month + 1;
                 if (month > 12)
                     month = 1;
-                DateTime? fiscalStartDate = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - 1, month, 1));
+                DateTime? fiscalStartDate = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - (month == 1 ? 0 : 1), month, 1));
                 // Both dates below are used only in the warning text. With a June close in year Y,
                 // this date is July 1 of Y-2, and the next one is June 30 of Y-1.
                 DateTime? prevFiscalEndDate = new DateTime?(new DateTime(fiscalStartDate.Value.Year - 1, fiscalStartDate.Value.Month, 1));
-                DateTime? prevFiscalEndDate1 = new DateTime? (new DateTime(glYearEndClose.date.Value.Year -1, glYearEndClose.date.Value.Month, glYearEndClose.date.Value.Day));
+                DateTime? prevFiscalEndDate1 = new DateTime? (new DateTime(glYearEndClose.date.Value.Year -1, glYearEndClose.date.Value.Month, Math.Min(glYearEndClose.date.Value.Day, DateTime.DaysInMonth(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month))));
                 // Only entry dates before the fiscal start prompt the user. Later dates save
                 // without asking.
                 if (ledger.entryDate.Value < fiscalStartDate.Value)
