@@ -248,10 +248,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 		int lastclosedmonth = glYearEndClose.date.Value.Month + 1;
 		// A December close gives 13 here, which is January.
 		if (lastclosedmonth == 13) lastclosedmonth = 1;
-		DateTime? currentbusinessyearstart = new DateTime(glYearEndClose.date.Value.Year - 1, lastclosedmonth, 1);
+		DateTime? currentbusinessyearstart = new DateTime(glYearEndClose.date.Value.Year - (lastclosedmonth == 1 ? 0 : 1), lastclosedmonth, 1);
 		DateTime? lastbusinessyearstart = new DateTime(currentbusinessyearstart.Value.Year - 1, currentbusinessyearstart.Value.Month, 1);
-		// A close date of February 29 throws here, because the year before has no such day.
-		DateTime? date = new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, glYearEndClose.date.Value.Day);
+		DateTime? date = new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, Math.Min(glYearEndClose.date.Value.Day, DateTime.DaysInMonth(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month)));
 		if (ledger.entryDate.Value < currentbusinessyearstart.Value)
 		{
 		DialogResult sresult = MessageBox.Show(SeedData.eHJNYN113(32813) + lastbusinessyearstart.Value.ToShortDateString() + SeedData.eHJNYN113(32967) + date.Value.ToShortDateString() + SeedData.eHJNYN113(32979), SeedData.eHJNYN113(33283), MessageBoxButtons.YesNo, MessageBoxIcon.Warning);
@@ -418,9 +417,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 		int startmonth=Int32.Parse(glSetup.businessYearEnd);
 		int lastclosedmonth = glYearEndClose.date.Value.Month + 1;
 		if (lastclosedmonth == 13) lastclosedmonth = 1;
-		DateTime? currentbusinessyearstart =new DateTime(glYearEndClose.date.Value.Year-1,lastclosedmonth,1);
+		DateTime? currentbusinessyearstart =new DateTime(glYearEndClose.date.Value.Year-(lastclosedmonth == 1 ? 0 : 1),lastclosedmonth,1);
 		DateTime? lastbusinessyearstart =new DateTime(currentbusinessyearstart.Value.Year-1,currentbusinessyearstart.Value.Month,1);
-		DateTime? date=new DateTime(glYearEndClose.date.Value.Year-1,glYearEndClose.date.Value.Month , glYearEndClose.date.Value.Day);
+		DateTime? date=new DateTime(glYearEndClose.date.Value.Year-1,glYearEndClose.date.Value.Month , Math.Min(glYearEndClose.date.Value.Day, DateTime.DaysInMonth(glYearEndClose.date.Value.Year-1, glYearEndClose.date.Value.Month)));
 		if (ledger.entryDate.Value < currentbusinessyearstart.Value)
 		{
 		DialogResult sresult =MessageBox.Show("The data entry is now going to change from the current business year("+lastbusinessyearstart.Value.ToShortDateString() +" to "+ date.Value.ToShortDateString() +" ) to the previous business year. \nPosting to a prior year is allowed, but it could have consequences on any prior year reports that have been previously run or distributed to outside parties.\nPosting to a prior year could also cause corruption in the year-to-date totals in Grants. \nWe therefore suggest that instead of changing this entry's date, you simply enter this data as a brand new GL entry. \n \nClick YES to proceed or NO to abort.",
