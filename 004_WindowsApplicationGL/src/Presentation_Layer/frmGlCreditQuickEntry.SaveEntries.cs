@@ -501,14 +501,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                     // Start of the fiscal year before the close date's year, e.g. a close on
                     // 2021-06-30 gives 2020-07-01; dates before it raise the warning.
-                    DateTime? startDateYearAgo = new DateTime? (new DateTime(glYearEndClose.date.Value.Year - 1, month, 1));
+                    DateTime? startDateYearAgo = new DateTime? (new DateTime(glYearEndClose.date.Value.Year - (month == 1 ? 0 : 1), month, 1));
                     DateTime? startDate2YearAgo = new DateTime? (new DateTime(startDateYearAgo.Value.Year - 1, startDateYearAgo.Value.Month, 1));
 
 
 
                     // Same day and month as the close, one year earlier; it ends the period named
                     // in the warning text.
-                    DateTime? endDate = new DateTime? (new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, glYearEndClose.date.Value.Day));
+                    DateTime? endDate = new DateTime? (new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, Math.Min(glYearEndClose.date.Value.Day, DateTime.DaysInMonth(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month))));
 
 
                     if (date < startDateYearAgo.Value)
