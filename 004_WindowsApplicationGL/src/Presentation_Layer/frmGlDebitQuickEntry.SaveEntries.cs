@@ -395,10 +395,10 @@ namespace WindowsApplication_GL.Presentation_Layer {
                     Int32 monthNextStartDate = glYearEndClose.date.Value.Month + 1;
                     if ( monthNextStartDate == 13 )
                         monthNextStartDate = 1;
-                    DateTime? nextStartDate = new DateTime( glYearEndClose.date.Value.Year - 1, monthNextStartDate, 1 );
+                    DateTime? nextStartDate = new DateTime( glYearEndClose.date.Value.Year - ( monthNextStartDate == 1 ? 0 : 1 ), monthNextStartDate, 1 );
 
                     DateTime? lastStartDate = new DateTime( nextStartDate.Value.Year - 1, nextStartDate.Value.Month, 1 );
-                    DateTime? lastEndDate = new DateTime( glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, glYearEndClose.date.Value.Day );
+                    DateTime? lastEndDate = new DateTime( glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, Math.Min( glYearEndClose.date.Value.Day, DateTime.DaysInMonth( glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month ) ) );
 
                     // An entry date before nextStartDate falls in a closed year, so the user must
                     // confirm before saving.
