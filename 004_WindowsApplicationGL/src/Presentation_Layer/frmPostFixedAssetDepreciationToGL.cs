@@ -262,9 +262,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // For example, a close date of 2015-05-31 gives a start of 2014-06-01, an
                     // ending of 2013-06-01 and a currentDate of 2014-05-31. The last two values
                     // are used only in the warning text.
-                    DateTime? beginningDateFiscalYear = new DateTime(glYearEndClose.date.Value.Year - 1, startingMonth, 1);
+                    DateTime? beginningDateFiscalYear = new DateTime(glYearEndClose.date.Value.Year - (startingMonth == 1 ? 0 : 1), startingMonth, 1);
                     DateTime? endingDateFiscalYear = new DateTime(beginningDateFiscalYear.Value.Year - 1, beginningDateFiscalYear.Value.Month, 1);
-                    DateTime? currentDate = new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, glYearEndClose.date.Value.Day);
+                    DateTime? currentDate = new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, Math.Min(glYearEndClose.date.Value.Day, DateTime.DaysInMonth(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month)));
 
                     // Only dates before the fiscal start trigger a warning, and answering Yes
                     // continues with the posting.
