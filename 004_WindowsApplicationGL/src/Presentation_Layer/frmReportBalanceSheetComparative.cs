@@ -549,7 +549,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     accountEntries[0].col1AccountTotalStr = string.Empty;
 
                 // Remove all entries with 0.00 for the subtotals.
-                accountEntries.RemoveAll(i => i.col1AccountTotal == 0 && i.accountType != GLGlobalVariables.GLaccount);
+                accountEntries.RemoveAll(i => i.col1AccountTotal == 0 && i.accountType != GLGlobalVariables.GLStatement);
 
                 // This is simulating a blank line
                 var tempBlank = new ReportBSComparativeTable()
