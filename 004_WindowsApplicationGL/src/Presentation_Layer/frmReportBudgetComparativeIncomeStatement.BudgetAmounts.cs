@@ -55,12 +55,15 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Under this year-end setting only the month number is compared, not the year, so rows
             // from any year whose month falls between the start and end months are included. A
-            // range that crosses a year boundary (start month greater than end month) selects
-            // nothing.
+            // range that crosses a year boundary (start month greater than end month) takes the
+            // months from the start month to December and from January to the end month.
             if (glSetUp.businessYearEnd == PublicVariables._ModTalritorVariable.Return())
             {
                 budgetAmt = acctGroupEntries.FindAll(delegate(BudgetTable entry)
                 {
+                    if (options.startDate.Value.Month > options.endDate.Value.Month)
+                        return entry.yearMonth.Month >= options.startDate.Value.Month ||
+                            entry.yearMonth.Month <= options.endDate.Value.Month;
                     return entry.yearMonth.Month >= options.startDate.Value.Month &&
                         entry.yearMonth.Month <= options.endDate.Value.Month;
                 }).Sum(i => i.monthlyAmount);
