@@ -211,7 +211,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
         /// <summary>
         /// Adds master balances for every account the group's account consolidates. The
-        /// year comes from the report end date.
+        /// year comes from the report start date, as in setGLAmounts.
         /// </summary>
         private decimal consolidateMasterEntries(ChartOfAccountsTable coa, List<ChartOfAccountsTable> accounts, ReportOptions options)
         {
@@ -222,7 +222,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             });
             foreach (ChartOfAccountsTable mAccts in masterAccts)
             {
-                amount =amount + getOpeningBalancesFromMaster(mAccts.id, options.endDate.Value.Year, options.idDept);
+                amount =amount + getOpeningBalancesFromMaster(mAccts.id, options.startDate.Value.Year, options.idDept);
             }
             return amount;
         }
