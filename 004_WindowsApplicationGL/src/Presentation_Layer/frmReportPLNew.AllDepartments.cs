@@ -65,9 +65,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 						acctEntriesFromTo = acctEntriesFromToALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						acctEntriesYTDAsOf = acctEntriesYTDAsOfALL.FindAll(delegate(ReportPLTable plt) { return plt.idDept == options.idDept; });
 						masterEntries = masterEntriesALL.FindAll(delegate(GLMasterTable g) { return g.idDepartment == options.idDept; });
-						// Inventory is narrowed only when the list was loaded. Once narrowed it
-						// stays the last department's slice, so later reports in the same run see
-						// that slice rather than the full set.
+						// Inventory is narrowed only when the list was loaded. It stays the last
+						// department's slice until the end of this choice.
 						if (inventoryEntriesYTD != null)
 							inventoryEntriesYTD = inventoryEntriesYTDALL.FindAll(delegate(ReportPLTable i) { return i.idDept == options.idDept; });
 
@@ -104,8 +103,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 					tempDataALL.AddRange(buildDataForPLReport(options));
 					tempDataALL[tempDataALL.Count - 1].pageOptions = "PAGEBREAK";
 
-					// The per-department loops below do not touch inventoryEntriesYTD, so it keeps
-					// whatever the previous report left in it.
+					// The per-department loops below do not touch inventoryEntriesYTD, so every section
+					// uses the full set.
 					foreach (MainDepartmentsTable md in depts)
 					{
 						options.idDept = md.id;
@@ -323,11 +322,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 					frmReportDisclaimerLetter f = new frmReportDisclaimerLetter(options.endDate.Value);
 				}
 
-				// Resets the department to -1 after each choice, whether or not it matched. The
-				// next report's company-wide section then runs without a department. The working
-				// lists are not reset here, so the earlier P&L reports still start from whatever a
-				// prior report left in them.
+				// Resets the department to -1 and the working lists to the full sets after each
+				// choice, whether or not it matched. The next report's company-wide section then
+				// runs without a department, over every department's entries.
 				options.idDept = -1;
+				masterEntries = masterEntriesALL;
+				acctEntriesFromTo = acctEntriesFromToALL;
+				acctEntriesYTDAsOf = acctEntriesYTDAsOfALL;
+				inventoryEntriesYTD = inventoryEntriesYTDALL;
 			}
 		}
     }
