@@ -117,11 +117,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             glSetUp = glc.populateGLSetup();
             // An empty year end would make Int32.Parse fail later. The setup form is shown modally
-            // instead, and the setup is read again after it closes.
+            // instead, and the setup is read again after it closes; if it is still empty, no
+            // report is built.
             if (glSetUp.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
                 glSetUp = glc.populateGLSetup();
+                if (glSetUp.businessYearEnd == string.Empty)
+                    return;
             }
             // Read after any setup correction, so the corrected value is used.
             yearEndMonth = glc.getYearEndFromGLSetupTable();
@@ -335,7 +338,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void printTheReport(ReportOptions options)
         {
             // An empty options string produces no report at all.
-            if (options.optionsChosen != string.Empty)
+            if (options.optionsChosen != string.Empty && yearEndMonth != string.Empty)
             {
                 if (options.idDept == -1)
                 {
