@@ -88,6 +88,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 GLSetupEndOfYearEmpty();
 
                 glSetUp = glc.populateGLSetup();
+                if (glSetUp.businessYearEnd == string.Empty)
+                    glSetUp.businessYearEnd = "0";
             }
 
             coas = glc.populateChartOfAccounts();
