@@ -221,7 +221,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // another column first assigns None to that column.
                 if(ht.Column == 0) orderDebits = SortFlags.Ascending;
             }
-            grdBankReconcilationDebits.Cols[ht.Column].Sort = orderDebits;
+            if (ht.Column >= 0)
+                grdBankReconcilationDebits.Cols[ht.Column].Sort = orderDebits;
 
             // Columns 0 to 3 are sorted here by date, check number, description and amount. Clicks
             // on other header columns change no order.
@@ -314,7 +315,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (ht.Column == 0) orderCredits = SortFlags.Ascending;
             }
-            grdBankReconcilationCredits.Cols[ht.Column].Sort = orderCredits;
+            if (ht.Column >= 0)
+                grdBankReconcilationCredits.Cols[ht.Column].Sort = orderCredits;
 
             if (ht.Type.ToString() == "ColumnHeader")
             {
