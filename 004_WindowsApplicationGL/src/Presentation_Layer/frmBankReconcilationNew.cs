@@ -356,7 +356,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         /// <summary>
         /// Yes replaces the in-progress file and No discards it. With YesNo buttons there is no way
-        /// to cancel. The old file is deleted before saving so that only one saved file matches
+        /// to cancel. The old file is deleted after saving so that only one saved file matches
         /// this date and account.
         /// </summary>
         private void btnCloseHandler()
@@ -364,12 +364,12 @@ namespace WindowsApplication_GL.Presentation_Layer
             var retVal = MessageBox.Show(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(187878), eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(188008), MessageBoxButtons.YesNo, MessageBoxIcon.Question);
             if (retVal == DialogResult.Yes)
             {
+                saveBankReconcilationXml();
+
                 // An empty fileInProgress means no saved file was matched, so there is nothing to
                 // delete.
                 if (savedOptions.fileInProgress != string.Empty)
                     File.Delete(savedOptions.fileInProgress);
-
-                saveBankReconcilationXml();
             }
             else
             if (retVal == DialogResult.No)
