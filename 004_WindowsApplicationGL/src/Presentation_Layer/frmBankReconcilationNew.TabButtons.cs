@@ -108,12 +108,14 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Throws on empty or non-numeric text, because decimal.Parse does not fall back to zero.
+        /// Empty text is read as zero. Throws on non-numeric text, because decimal.Parse does
+        /// not fall back to zero.
         /// </summary>
         decimal stringToNum(string number)
         {
             decimal result = 0;
-            result = decimal.Parse(number);
+            if (!String.IsNullOrEmpty(number))
+                result = decimal.Parse(number);
             return result;
         }
 
