@@ -40,7 +40,7 @@ namespace WindowsApplication_GL.Presentation_Layer
       // 0.
       deposit=bankReconcilationDebitEntries.Where(u => u.cleared.Equals(false)).Sum(u => u.debitAmount);
       checksum=bankReconcilationCreditEntries.Where(u => u.cleared.Equals(false)).Sum(u => -u.creditAmount);
-      txtBankStatementBalances.Text = numToString(Decimal.Parse(txtBankBalance.Text));
+      txtBankStatementBalances.Text = numToString(stringToNum(txtBankBalance.Text));
       txtPlusDepositsNotCleared.Text = numToString(deposit);
       txtMinusChecksNotCleared.Text = numToString(checksum);
       // Example: statement 900.00, uncleared deposits 200.00, uncleared checks 70.00 gives
@@ -101,7 +101,7 @@ namespace WindowsApplication_GL.Presentation_Layer
       // separates outstanding entries from current ones.
       deposit = bankReconcilationDebitEntries.Where(u => u.cleared.Equals(true)).Sum(u => u.debitAmount);
       checksum = bankReconcilationCreditEntries.Where(u => u.cleared.Equals(true)).Sum(u => -u.creditAmount);
-      txtBankStatementBalances.Text = numToString(Decimal.Parse(txtBankBalance.Text));
+      txtBankStatementBalances.Text = numToString(stringToNum(txtBankBalance.Text));
       txtPlusDepositsNotCleared.Text = numToString(deposit);
       txtMinusChecksNotCleared.Text = numToString(checksum);
       txtAdjustedBankBalances.Text = numToString(Decimal.Parse(txtBankStatementBalances.Text) + deposit - checksum);
