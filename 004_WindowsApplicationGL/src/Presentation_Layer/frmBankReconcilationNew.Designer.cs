@@ -248,7 +248,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             //here I need to check if the fiscal year is the same as the calendar year or not
             //if it is not I have to process the starting date first
-            if (glSetup.businessYearEnd.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(437988)))//fiscal year is same as calendar year
+            if (glSetup.businessYearEnd == String.Empty || glSetup.businessYearEnd.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(437988)))//fiscal year is same as calendar year
             {
                 // For a calendar fiscal year, the year starts on 1 January of the end date's year.
                 options.startDate = new DateTime(options.endDate.Value.Year, 1, 1);
@@ -335,7 +335,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             lblCoaBalanceDate.Text = eSTtrkpk2xnMmkLUTv.eHJNYN113(438360) + dateToCheck.ToShortDateString();
 
             //dates of checks and deposits 
-            DateTime startOfMonthOfEndDate = new DateTime(options.startDate.Value.Year , options.endDate.Value.Month, 1);
+            DateTime startOfMonthOfEndDate = new DateTime(options.endDate.Value.Year , options.endDate.Value.Month, 1);
             lblDepAndChecksDates.Text = eSTtrkpk2xnMmkLUTv.eHJNYN113(438402) + startOfMonthOfEndDate.ToShortDateString() + eSTtrkpk2xnMmkLUTv.eHJNYN113(438446) + options.endDate.Value.ToShortDateString();
 
             //set the initial color of the balances to green
