@@ -498,7 +498,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         string FormatUseAutomatedDecimalPointEntry(decimal amount)
         {
             string newAmount = string.Empty;
-            string amountStr = amount.ToString();
+            string amountStr = amount.ToString(System.Globalization.CultureInfo.InvariantCulture);
             decimal tempAmount = 0;
             if (amountStr.Contains("."))
             {
