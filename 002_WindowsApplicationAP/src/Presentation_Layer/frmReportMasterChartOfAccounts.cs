@@ -476,33 +476,14 @@ namespace WindowsApplication_AP.Presentation_Layer
             WindowsApplication_AP.Business_Layer.ReportCOATable spaceRow = new WindowsApplication_AP.Business_Layer.ReportCOATable();
             List<WindowsApplication_AP.Business_Layer.ReportCOATable> monthData = new List<WindowsApplication_AP.Business_Layer.ReportCOATable>();
 
-            // Exactly the first twelve groups are read by index, so fewer than twelve throws
-            // ArgumentOutOfRangeException and any group past the twelfth is left out. Every block
-            // except the last is followed by the shared spacer row.
-            monthData = setCoaGroupName(gcoas[0]);        monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[1]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[2]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[3]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[4]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[5]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[6]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[7]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[8]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[9]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[10]); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[11]);
-            anualData.AddRange(monthData);
+            // Every group is read in turn, and every block except the last is followed by the
+            // shared spacer row.
+            foreach (WindowsApplication_AP.Business_Layer.GroupChartOfAccounts gcoa in gcoas)
+            {
+                if (anualData.Count > 0) anualData.Add(spaceRow);
+                monthData = setCoaGroupName(gcoa);
+                anualData.AddRange(monthData);
+            }
             for (int i = 0; i < anualData.Count; i++)
             {
                 anualData[i].businessName = getCompanyName();
@@ -660,32 +641,14 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             WindowsApplication_AP.Business_Layer.ReportCOATable spaceRow = new WindowsApplication_AP.Business_Layer.ReportCOATable();
             List<WindowsApplication_AP.Business_Layer.ReportCOATable> monthData = new List<WindowsApplication_AP.Business_Layer.ReportCOATable>();
-            // Needs at least twelve groups, the same as the listing built by name. The GL rows are
+            // Every group is read in turn, the same as the listing built by name. The GL rows are
             // already filtered by department before they are passed in.
-            monthData = setCoaGroupName(gcoas[0], endOfMonthdata, options);            monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[1], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[2], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[3], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[4], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[5], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[6], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[7], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[8], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[9], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[10], endOfMonthdata, options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[11], endOfMonthdata, options);
-            anualData.AddRange(monthData);
+            foreach (WindowsApplication_AP.Business_Layer.GroupChartOfAccounts gcoa in gcoas)
+            {
+                if (anualData.Count > 0) anualData.Add(spaceRow);
+                monthData = setCoaGroupName(gcoa, endOfMonthdata, options);
+                anualData.AddRange(monthData);
+            }
             
             WindowsApplication_AP.Business_Layer.MainDepartments dept = null;
             String deptName = String.Empty;
@@ -768,32 +731,14 @@ namespace WindowsApplication_AP.Presentation_Layer
             
             List<WindowsApplication_AP.Business_Layer.ReportCOATable> monthData = new List<WindowsApplication_AP.Business_Layer.ReportCOATable>();
             WindowsApplication_AP.Business_Layer.ReportCOATable spaceRow = new WindowsApplication_AP.Business_Layer.ReportCOATable();
-            // Requires at least twelve groups. The balances depend only on options, because no GL
+            // Every group is read in turn. The balances depend only on options, because no GL
             // rows are read for this report.
-            monthData = setCoaGroupName(gcoas[0],options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[1],options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[2], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[3], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[4], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[5], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[6], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[7], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[8], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[9], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[10], options); monthData.Add(spaceRow);
-            anualData.AddRange(monthData);
-            monthData = setCoaGroupName(gcoas[11], options);
-            anualData.AddRange(monthData);
+            foreach (WindowsApplication_AP.Business_Layer.GroupChartOfAccounts gcoa in gcoas)
+            {
+                if (anualData.Count > 0) anualData.Add(spaceRow);
+                monthData = setCoaGroupName(gcoa, options);
+                anualData.AddRange(monthData);
+            }
 
             WindowsApplication_AP.Business_Layer.MainDepartments dept = null;
             String deptName = String.Empty;
