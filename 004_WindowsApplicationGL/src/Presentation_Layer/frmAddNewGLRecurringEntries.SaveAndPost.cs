@@ -232,7 +232,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 DateTime? ye = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - 1 + (month_ == 1 ? 1 : 0), month_, 1));
                 DateTime? ys = new DateTime?(new DateTime(ye.Value.Year - 1, ye.Value.Month, 1));
-                DateTime? yankipare = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, glYearEndClose.date.Value.Day));
+                DateTime? yankipare = new DateTime?(new DateTime(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month, Math.Min(glYearEndClose.date.Value.Day, DateTime.DaysInMonth(glYearEndClose.date.Value.Year - 1, glYearEndClose.date.Value.Month))));
                 // Only entry dates before ye trigger the warning. Later dates post without asking.
                 if (ledger.entryDate.Value < ye.Value)
                 {
