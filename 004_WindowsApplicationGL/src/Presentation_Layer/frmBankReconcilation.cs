@@ -221,12 +221,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 // businessYearEnd is read as the number of the month that ends the year, and the
-                // year starts in the month after it. Only 1 to 11 reach the helper with a valid
-                // month; 12 would give 13, and the range check throws. For example, a year end of
+                // year starts in the month after it; 12 wraps round to 1. For example, a year end of
                 // 6 and an end date of 15 Mar 2023 give a start month of 7, and the start date
                 // becomes 1 Jul 2022.
                 int iMonth = Int32.Parse(glSetup.businessYearEnd);
-                DateTime startOfYear = GetStartOfFinancialYear(options.endDate.Value, iMonth + 1);
+                DateTime startOfYear = GetStartOfFinancialYear(options.endDate.Value, iMonth % 12 + 1);
                 options.startDate = startOfYear;
             }
             // This must follow the start-date assignment above, because the query reads
