@@ -129,9 +129,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 int month = int.Parse(glSetUp.businessYearEnd);
                 // businessYearEnd holds the closing month, so the fiscal year opens the month
-                // after it. Example: "6" gives a start month of 7. A value of "12" makes this 13
-                // and the call throws.
-                DateTime holdStartDate = GetStartOfFinancialYear(options.startDate.Value, month+1);
+                // after it. Example: "6" gives a start month of 7, and "12" wraps round to 1.
+                DateTime holdStartDate = GetStartOfFinancialYear(options.startDate.Value, month % 12 + 1);
                 optionsTemp.startDate = holdStartDate;
             }
             optionsTemp.endDate = options.endDate;
@@ -223,7 +222,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 int month = int.Parse(glSetUp.businessYearEnd);
-                DateTime testHoldStartDate = GetStartOfFinancialYear(options.startDate.Value, month + 1);
+                DateTime testHoldStartDate = GetStartOfFinancialYear(options.startDate.Value, month % 12 + 1);
                 dateForBalance = testHoldStartDate;
                 _accountTotal = getOpeningBalances(options, dateForBalance.Year);
                 // This compares against month + 1, the fiscal start month, which matches the start
