@@ -439,9 +439,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Any value other than "Dec" must parse as a month number, or int.Parse throws.
                 // The year starts the month after it ends. For example, 6 gives a start month of
                 // 7, so an end date in March starts the year on July 1 of the previous calendar
-                // year. A value of 12 gives 13, which GetStartOfFinancialYear rejects.
+                // year. A value of 12 wraps round to a start month of 1.
                 int endMonth = int.Parse(glSetUp.businessYearEnd);
-                DateTime acStart = GetStartOfFinancialYear(options.endDate.Value, endMonth + 1);
+                DateTime acStart = GetStartOfFinancialYear(options.endDate.Value, endMonth % 12 + 1);
                 tempOptions.startDate = acStart;
             }
             tempOptions.endDate = options.endDate;
