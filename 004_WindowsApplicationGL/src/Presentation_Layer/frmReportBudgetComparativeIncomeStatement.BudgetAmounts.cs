@@ -395,7 +395,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int m = int.Parse(glSetUp.businessYearEnd);
                 // Fiscal year: the month after the configured year-end month is the first month of
                 // the financial year, and the year to date starts there.
-                DateTime d = GetStartOfFinancialYear(options.endDate.Value, m + 1);
+                DateTime d = GetStartOfFinancialYear(options.endDate.Value, m % 12 + 1);
                 ytdOptions.startDate = d;
 
                 // The month count subtracts month numbers without regard to year, so a period that
