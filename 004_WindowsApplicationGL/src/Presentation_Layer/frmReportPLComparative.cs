@@ -357,11 +357,13 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             this.glSetUp = this.glc.populateGLSetup();
             // If no business year end is set, the setup form opens and then the setup is read
-            // again. If the user still leaves it empty, int.Parse in setPeriodDates throws.
+            // again. If the user still leaves it empty, no report is built.
             if (this.glSetUp.businessYearEnd == string.Empty)
             {
                 this.GLSetupEndOfYearEmpty();
                 this.glSetUp = this.glc.populateGLSetup();
+                if (this.glSetUp.businessYearEnd == string.Empty)
+                    return;
             }
             this.gcoas = this.glc.populateGroupChartOfAccounts();
             this.subHeaders = this.gcoas.FindAll(p => (p.isHeader == VeltaTec.YES));
@@ -579,7 +581,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private void printTheReport(ReportOptions options)
         {
-            if (options.optionsChosen != string.Empty)
+            if (options.optionsChosen != string.Empty && this.glSetUp.businessYearEnd != string.Empty)
             {
                 if (options.optionsChosen != string.Empty)
                 {
