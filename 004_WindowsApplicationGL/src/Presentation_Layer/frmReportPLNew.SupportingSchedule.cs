@@ -15,7 +15,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (options.specialCase)
                 includeAccountNumbers = true;
 
-            if (options.optionsChosen != string.Empty)
+            if (options.optionsChosen != string.Empty && glSetUp.businessYearEnd != string.Empty)
             {
                 // With no departments loaded, the department option is forced to 0, which
                 // suppresses the department heading.

@@ -107,11 +107,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             glSetUp = glc.populateGLSetup();
             // The setup dialog is shown and the setup is read again. If the year end is still
-            // empty after the dialog closes, loading carries on anyway.
+            // empty after the dialog closes, no report is built.
             if (glSetUp.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
                 glSetUp = glc.populateGLSetup();
+                if (glSetUp.businessYearEnd == string.Empty)
+                    return;
             }
             coas = glc.populateChartOfAccounts();
 
