@@ -78,12 +78,14 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             glSetup = glc.populateGLSetup();
             // When the fiscal year end has never been set, the user must set it in the settings
-            // dialog and the setup is reloaded. If it is still empty afterwards, setTrialBalance
-            // treats it as non-calendar and int.Parse throws.
+            // dialog and the setup is reloaded. If it is still empty afterwards, no report is
+            // built.
             if (glSetup.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
                 glSetup = glc.populateGLSetup();
+                if (glSetup.businessYearEnd == string.Empty)
+                    return;
             }
 
             coas = glc.populateChartOfAccounts();
@@ -103,6 +105,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void printTheReport(ReportOptions options)
         {
+            if (glSetup.businessYearEnd == string.Empty)
+                return;
             // Setup variables for printing
             string reportName = string.Empty;
             string reportFileXml = string.Empty;
