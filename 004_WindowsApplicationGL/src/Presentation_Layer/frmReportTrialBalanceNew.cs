@@ -134,11 +134,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             mainBusinessInfo = glc.populateMainBusinessInfo();
             glSetup = glc.populateGLSetup();
             // An empty year end cannot be parsed later, so the user is sent to the setup form and
-            // the setup is read again after that dialog closes.
+            // the setup is read again after that dialog closes; if it is still empty, no report
+            // is built.
             if (glSetup.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
                 glSetup = glc.populateGLSetup();
+                if (glSetup.businessYearEnd == string.Empty)
+                    return;
             }
             coas = glc.populateChartOfAccounts();
             gcoas = glc.populateGroupChartOfAccounts();
@@ -176,6 +179,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private void printTheReport(ReportOptions options)
         {
+            if (glSetup.businessYearEnd == string.Empty)
+                return;
             if (depts.Count == 0)
                 options.idDept = 0;
             if (options.idDept == -2)
