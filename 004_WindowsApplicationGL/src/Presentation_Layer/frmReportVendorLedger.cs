@@ -64,9 +64,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (glSetup.businessYearEnd == string.Empty)
             {
                 // The setup dialog is modal, so the setup is read again only after it closes; if
-                // the user leaves the year end empty, the report build later fails to parse it.
+                // the user leaves the year end empty, no report is built.
                 GLSetupEndOfYearEmpty();
                 glSetup = glc.populateGLSetup();
+                if (glSetup.businessYearEnd == string.Empty)
+                    return;
             }
             vendors = glc.populateMainVendors();
             masterEntries = glc.populateGLMaster();
@@ -86,6 +88,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void printTheReport(ReportOptions options)
         {
+            if (glSetup.businessYearEnd == string.Empty)
+                return;
             string reportName = string.Empty;
             string reportFileXml = string.Empty;
 
