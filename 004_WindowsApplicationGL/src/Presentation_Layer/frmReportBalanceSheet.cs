@@ -148,11 +148,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             glSetUp = glc.populateGLSetup();
 
             // An empty year end would stop the start date from being derived, so the setup form is
-            // shown modally and the setup is reloaded with what the user entered.
+            // shown modally and the setup is reloaded with what the user entered; if it is still
+            // empty, no report is built.
             if (glSetUp.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
                 glSetUp = glc.populateGLSetup(); // refresh, since the user entered the data.               
+                if (glSetUp.businessYearEnd == string.Empty)
+                    return;
             }
 
             mainBusinessTable = glc.populateMainBusinessInfo();
@@ -383,7 +386,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void printTheReport(ReportOptions options)
         {
             // With no report chosen, nothing is fetched or shown.
-            if (options.optionsChosen != string.Empty)
+            if (options.optionsChosen != string.Empty && glSetUp.businessYearEnd != string.Empty)
             {
                 // An idDept of -1 selects the combined report with one section per department.
                 if (options.idDept == -1)
