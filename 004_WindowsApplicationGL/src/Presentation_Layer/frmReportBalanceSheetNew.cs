@@ -149,11 +149,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             glSetUp = glc.populateGLSetup();
 
             // Reporting needs the fiscal year end, so the user is sent to the setup form and the
-            // setup is read again afterwards; if it is still empty, the later parse of it fails.
+            // setup is read again afterwards; if it is still empty, no report is built.
             if(glSetUp.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
                 glSetUp = glc.populateGLSetup();
+                if (glSetUp.businessYearEnd == string.Empty)
+                    return;
             }
             mainBusinessTable = glc.populateMainBusinessInfo();
             gcoas = glc.populateGroupChartOfAccounts();
@@ -386,7 +388,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // optionsChosen is a '|' separated list of report names; an empty string means nothing
             // was selected and no report is shown.
-            if (options.optionsChosen != string.Empty)
+            if (options.optionsChosen != string.Empty && glSetUp.businessYearEnd != string.Empty)
             {
                 //If departments list is empty, then all departments printed is the same as Option 0 (Company Wide)
                 if (depts.Count == 0) options.idDept = 0;
