@@ -1609,6 +1609,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 GLSetupEndOfYearEmpty();
                 // Call this again to pick up the new glSetup.businessYearEnd value after setting it, reading the record again.
+                // If it is still empty, the handlers build no report.
                 glSetup = glc.populateGLSetup();
             }
 
@@ -1699,6 +1700,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 include3rdYear = true;
 
             getRecordsForBSReport(options);
+            if (glSetup.businessYearEnd == string.Empty)
+                return;
 
             // Getting all the records for all the departments
             masterEntries = masterEntriesALL;
@@ -1810,6 +1813,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 include3rdYear = true;
 
             getRecordsForBSReport(options);
+            if (glSetup.businessYearEnd == string.Empty)
+                return;
 
             foreach (string i in s)
             {
