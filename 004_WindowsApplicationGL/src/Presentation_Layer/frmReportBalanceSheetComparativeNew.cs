@@ -1550,7 +1550,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             glSetup = glc.populateGLSetup();
             // An empty Business Year End makes setCurrentGroup unable to pick a fiscal start. The
-            // setup dialog is shown, and the setup is read again after it closes.
+            // setup dialog is shown, and the setup is read again after it closes; if it is still
+            // empty, the handlers build no report.
             if (glSetup.businessYearEnd == string.Empty)
             {
                 GLSetupEndOfYearEmpty();
@@ -1654,6 +1655,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             // These records load after include3rdYear is set from the options, so the date window
             // built there reaches a third year back when it is chosen.
             GetRecordsForBSReport(options);
+            if (glSetup.businessYearEnd == string.Empty)
+                return;
 
             foreach (string o in optionSplit)
             {
@@ -1696,6 +1699,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 include3rdYear = true;
 
             GetRecordsForBSReport(options);
+            if (glSetup.businessYearEnd == string.Empty)
+                return;
             // GetRecordsForBSReport fills only the *ALL lists when idDept is -2, and it has
             // already dropped every row with department 0 from them. These assignments point the
             // working lists at that data, so the first page covers every department combined.
