@@ -21,6 +21,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             InitializeComponent();
             initData();
+            // With the year end still empty the screen closes as soon as it opens.
+            if (glSetup.businessYearEnd == string.Empty) { Shown += (sender, e) => Close(); return; }
             initFormControllers();
         }
 
@@ -37,8 +39,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             glSetup = glc.populateGLSetup();
             // The setup is read again after the dialog closes. If the year end is still empty,
-            // int.Parse below throws.
-            if (glSetup.businessYearEnd == string.Empty) { GLSetupEndOfYearEmpty(); glSetup = glc.populateGLSetup(); }
+            // nothing more is loaded.
+            if (glSetup.businessYearEnd == string.Empty) { GLSetupEndOfYearEmpty(); glSetup = glc.populateGLSetup(); if (glSetup.businessYearEnd == string.Empty) return; }
             coas = glc.populateChartOfAccounts();
             gcoas = glc.populateGroupChartOfAccounts();
             masterTable = glc.populateGLMaster();
