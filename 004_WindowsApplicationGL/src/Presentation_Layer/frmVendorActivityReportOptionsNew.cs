@@ -476,7 +476,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             if (e.KeyChar == (char)13)
             {
-                setEndOfMonthDate();
+                if (dateStarting.Text != string.Empty)
+                    setEndOfMonthDate();
                 SendKeys.Send("{TAB}");
                 e.Handled = true;
             }
@@ -496,19 +497,23 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Empty text counts as found, so each account field is optional. float.Parse throws on
-        /// text that is not numeric.
+        /// Empty text counts as found, so each account field is optional. Text that is not
+        /// numeric counts as not found.
         /// </summary>
         private bool accountEntryFound(string account)
         {
             if (account.Equals(String.Empty))
                 return true;
 
+            float accountNumber;
+            if (!float.TryParse(account, out accountNumber))
+                return false;
+
             // Valid account number
             ChartOfAccountsTable foundCoa = coas.Find(delegate(ChartOfAccountsTable i)
             {
                 // The match is exact float equality with accountNumber.
-                return i.accountNumber == float.Parse(account);
+                return i.accountNumber == accountNumber;
             });
 
             if (foundCoa == null)
