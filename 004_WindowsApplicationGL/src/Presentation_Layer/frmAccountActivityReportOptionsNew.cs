@@ -176,9 +176,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             // An empty account counts as found here; emptiness is rejected earlier by
             // isAccountEntryEmpty, so verifyFormEntryInvalid never reaches this with empty text.
             if (account.Equals(string.Empty)) return true;
-            // The combo text is parsed as a float and compared to accountNumber, so non-numeric
-            // text throws a FormatException instead of returning false.
-            ChartOfAccountsTable entry = coas.Find(a => a.accountNumber == float.Parse(account));
+            // The combo text is parsed as a float and compared to accountNumber; non-numeric text
+            // counts as not found.
+            float accountNumber;
+            if (!float.TryParse(account, out accountNumber)) return false;
+            ChartOfAccountsTable entry = coas.Find(a => a.accountNumber == accountNumber);
             if (entry == null) return false;
             return true;
         }
