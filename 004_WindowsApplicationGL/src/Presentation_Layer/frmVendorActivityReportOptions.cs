@@ -497,7 +497,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             // fill and the Tab.
             if (e.KeyChar == (char)Keys.Return)
             {
-                setEndOfMonthDate();
+                if (dateStarting.Text != string.Empty)
+                    setEndOfMonthDate();
                 SendKeys.Send("{TAB}");
                 e.Handled = true;
             }
