@@ -264,7 +264,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             if (e.KeyChar == (char)Keys.Return)
             {
-                setEndOfMonthDate();
+                if (this.dateStarting.Text != string.Empty)
+                    setEndOfMonthDate();
                 SendKeys.Send("{TAB}");
                 e.Handled = true;
             }
