@@ -254,7 +254,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private string FormatUseAutomatedDecimalPointEntry(decimal amount)
         {
             var amountResult = String.Empty;
-            var str = amount.ToString();
+            var str = amount.ToString(System.Globalization.CultureInfo.InvariantCulture);
             var amtResult = 0m;
 
             if (str.Contains("."))
