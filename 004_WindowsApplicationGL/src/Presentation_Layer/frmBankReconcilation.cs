@@ -213,7 +213,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             //here I need to check if the fiscal year is the same as the calendar year or not
             //if it is not I have to process the starting date first
-            if (glSetup.businessYearEnd.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(437988)))//fiscal year is same as calendar year
+            if (glSetup.businessYearEnd == String.Empty || glSetup.businessYearEnd.Equals(eSTtrkpk2xnMmkLUTv.eHJNYN113(437988)))//fiscal year is same as calendar year
             {
                 // For a calendar fiscal year, the year starts on 1 January of the end date's year.
                 options.startDate = new DateTime(options.endDate.Value.Year, 1, 1);
@@ -221,12 +221,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             else
             {
                 // businessYearEnd is read as the number of the month that ends the year, and the
-                // year starts in the month after it. Only 1 to 11 reach the helper with a valid
-                // month; 12 would give 13, and the range check throws. For example, a year end of
+                // year starts in the month after it; 12 wraps round to 1. For example, a year end of
                 // 6 and an end date of 15 Mar 2023 give a start month of 7, and the start date
                 // becomes 1 Jul 2022.
                 int iMonth = Int32.Parse(glSetup.businessYearEnd);
-                DateTime startOfYear = GetStartOfFinancialYear(options.endDate.Value, iMonth + 1);
+                DateTime startOfYear = GetStartOfFinancialYear(options.endDate.Value, iMonth % 12 + 1);
                 options.startDate = startOfYear;
             }
             // This must follow the start-date assignment above, because the query reads
@@ -300,7 +299,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             lblCoaBalanceDate.Text = eSTtrkpk2xnMmkLUTv.eHJNYN113(438360) + dateToCheck.ToShortDateString();
 
             //dates of checks and deposits 
-            DateTime startOfMonthOfEndDate = new DateTime(options.startDate.Value.Year , options.endDate.Value.Month, 1);
+            DateTime startOfMonthOfEndDate = new DateTime(options.endDate.Value.Year , options.endDate.Value.Month, 1);
             lblDepAndChecksDates.Text = eSTtrkpk2xnMmkLUTv.eHJNYN113(438402) + startOfMonthOfEndDate.ToShortDateString() + eSTtrkpk2xnMmkLUTv.eHJNYN113(438446) + options.endDate.Value.ToShortDateString();
 
             //set the initial color of the balances to green

@@ -55,12 +55,15 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Under this year-end setting only the month number is compared, not the year, so rows
             // from any year whose month falls between the start and end months are included. A
-            // range that crosses a year boundary (start month greater than end month) selects
-            // nothing.
+            // range that crosses a year boundary (start month greater than end month) takes the
+            // months from the start month to December and from January to the end month.
             if (glSetUp.businessYearEnd == PublicVariables._ModTalritorVariable.Return())
             {
                 budgetAmt = acctGroupEntries.FindAll(delegate(BudgetTable entry)
                 {
+                    if (options.startDate.Value.Month > options.endDate.Value.Month)
+                        return entry.yearMonth.Month >= options.startDate.Value.Month ||
+                            entry.yearMonth.Month <= options.endDate.Value.Month;
                     return entry.yearMonth.Month >= options.startDate.Value.Month &&
                         entry.yearMonth.Month <= options.endDate.Value.Month;
                 }).Sum(i => i.monthlyAmount);
@@ -392,7 +395,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 int m = int.Parse(glSetUp.businessYearEnd);
                 // Fiscal year: the month after the configured year-end month is the first month of
                 // the financial year, and the year to date starts there.
-                DateTime d = GetStartOfFinancialYear(options.endDate.Value, m + 1);
+                DateTime d = GetStartOfFinancialYear(options.endDate.Value, m % 12 + 1);
                 ytdOptions.startDate = d;
 
                 // The month count subtracts month numbers without regard to year, so a period that

@@ -439,9 +439,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Any value other than "Dec" must parse as a month number, or int.Parse throws.
                 // The year starts the month after it ends. For example, 6 gives a start month of
                 // 7, so an end date in March starts the year on July 1 of the previous calendar
-                // year. A value of 12 gives 13, which GetStartOfFinancialYear rejects.
+                // year. A value of 12 wraps round to a start month of 1.
                 int endMonth = int.Parse(glSetUp.businessYearEnd);
-                DateTime acStart = GetStartOfFinancialYear(options.endDate.Value, endMonth + 1);
+                DateTime acStart = GetStartOfFinancialYear(options.endDate.Value, endMonth % 12 + 1);
                 tempOptions.startDate = acStart;
             }
             tempOptions.endDate = options.endDate;
@@ -453,10 +453,15 @@ namespace WindowsApplication_GL.Presentation_Layer
                 allAccountsData = glc.populateComparativeBudgetReport(tempOptions);
             }
 
-            // The every-department run loads the budget by calendar year even when the business
-            // year does not end in December.
+            // The budget is loaded by calendar year when the business year ends in December, and
+            // by the financial-year date range otherwise.
             if (options.idDept == -1)
-                budgetEntriesALL = glc.populateBudget(options.endDate.Value.Year);
+            {
+                if (glSetUp.businessYearEnd.Equals("Dec"))
+                    budgetEntriesALL = glc.populateBudget(options.endDate.Value.Year);
+                else
+                    budgetEntriesALL = glc.PopulateBudget(tempOptions.startDate.Value, tempOptions.endDate.Value);
+            }
             else
             {
                 if (glSetUp.businessYearEnd.Equals("Dec"))
@@ -559,8 +564,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         decimal setGLAmounts(ChartOfAccountsTable acct, List<ReportBudgetComparativeTable> acctEntries, ReportOptions options)
         {
             decimal temp = glEntries(acct, acctEntries);
-            // The opening balance is taken for the year of the start date. In a non-December
-            // business year that can be the calendar year before the end date.
+            // The opening balance is taken for the year of the start date, as in
+            // consolidateMasterEntries.
             temp += getOpeningBalancesFromMaster(acct.id, options.startDate.Value.Year, options.idDept);
 
             return temp;
@@ -611,9 +616,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             foreach (ChartOfAccountsTable tempAcct in tempAccts)
             {
-                // This uses the end date's year, unlike setGLAmounts, which uses the start date's
-                // year.
-                openingBalanceCombined += getOpeningBalancesFromMaster(tempAcct.id, options.endDate.Value.Year, options.idDept);
+                // This uses the start date's year, as setGLAmounts does.
+                openingBalanceCombined += getOpeningBalancesFromMaster(tempAcct.id, options.startDate.Value.Year, options.idDept);
             }
 
             return openingBalanceCombined;
