@@ -535,7 +535,9 @@ namespace WindowsApplication_AP.Presentation_Layer
                         grd.Select(grd.Row, grd.Cols["Amount"].Index);
                         return;
                     }
-                    decimal newAmount = decimal.Parse(ParseForValidInput(amount.ToString()));
+                    // A result that is not a number (true, a text) reads as 0.
+                    decimal newAmount;
+                    decimal.TryParse(ParseForValidInput(amount.ToString()), out newAmount);
                     if (glSetup.open5 == "Yes")
                         grd[grd.Row, grd.Col] = FormatUseAutomatedDecimalPointEntry(newAmount);
                     else
