@@ -84,9 +84,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                     temp.Add(space);
                     // Skips past the rows just grouped so they are not emitted again; assumes the
                     // range rows sit directly after this subheader row. With 3 accounts in range,
-                    // i advances by 4 here and by 1 more in the loop, landing on the row after the
+                    // i advances by 3 here and by 1 more in the loop, landing on the row after the
                     // block.
-                    i = i + tempRange.Count + 1;
+                    i = i + tempRange.Count;
                 }//End of if
                 else
                 {
