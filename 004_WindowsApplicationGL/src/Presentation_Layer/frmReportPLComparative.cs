@@ -281,9 +281,9 @@ namespace WindowsApplication_GL.Presentation_Layer
             // the same range.
             if (time == options.startDate.Value)
             {
-                // Goes back one year but keeps the end date's month and day. new DateTime throws
-                // if that day does not exist in the earlier year, for example February 29.
-                DateTime time2 = new DateTime(options.startDate.Value.Year - 1, options.endDate.Value.Month, options.endDate.Value.Day);
+                // Goes back one year from the end date. AddYears moves February 29 to February 28
+                // when the earlier year is not a leap year.
+                DateTime time2 = options.endDate.Value.AddYears(-1);
                 DateTime time3 = GetStartOfFinancialYear(time2, businessYearEndMonth + 1);
                 if (this.twoYearsPrior)
                 {
@@ -499,7 +499,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Handles all departments, which is signalled by idDept == -1. The data is fetched once.
+        /// Handles all departments, which is signalled by idDept == -1. The data is fetched before
+        /// the loop, and again for the two-year option.
         /// One consolidated section is built first, then one section per department from
         /// allAccountsDataALL, and all of them are concatenated into a single report.
         /// </summary>
@@ -509,9 +510,8 @@ namespace WindowsApplication_GL.Presentation_Layer
             string reportFileXml = string.Empty;
             string path = string.Empty;
             string[] strArray = options.optionsChosen.Split(new char[] { '|' });
-            // Dates and data are fetched once, before the loop. For the 2CY option, twoYearsPrior
-            // is set after the dates were already computed, so those dates still use one-year
-            // offsets unless an earlier call set the flag.
+            // Dates and data are fetched before the loop. The 2CY option sets twoYearsPrior and
+            // fetches them again so they use two-year offsets.
             this.datesByPeriod = this.setPeriodDates(options);
             this.getAllAccountDataNeededForReport(options);
             this.allAccountsData = this.allAccountsDataALL;
@@ -547,6 +547,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (str4.Equals(VeltaTec.OPTION_P_L_SHOW_COMPARATIVE_2CY))
                 {
                     this.twoYearsPrior = true;
+                    options.idDept = -1L;
+                    this.datesByPeriod = this.setPeriodDates(options);
+                    this.getAllAccountDataNeededForReport(options);
+                    this.allAccountsData = this.allAccountsDataALL;
                     reportName = VeltaTec.PROFIT_N_LOSS_2YEAR_CALENDAR_REPORT;
                     path = VeltaTec.PROFIT_N_LOSS_2YEAR_CALENDAR_XML;
                     reportFileXml = this.reportPath + path + VeltaTec.PROFIT_N_LOSS_XML_REPORT_EXT;
