@@ -54,8 +54,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     return r.entryDate.Value.CompareTo(inventoryStartDate) >= 0 &&
                       r.entryDate.Value.CompareTo(changeDate.endDate) <= 0 && r.idChartOfAccounts == inventoryInfo.id;
                 });
-                // Ending inventory is the year-to-date movement minus the opening balance.
-                amount = entries.Sum(c => c.amount) - openingBalance;
+                // Ending inventory is the opening balance plus the year-to-date movement.
+                amount = openingBalance + entries.Sum(c => c.amount);
             }
 
             return amount;
