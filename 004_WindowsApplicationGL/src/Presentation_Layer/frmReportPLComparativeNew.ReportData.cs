@@ -84,9 +84,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // Skips past the rows just emitted as one group: the header row that precedes
                     // them plus the group's members. This assumes the group's rows sit together,
                     // directly after the header entry, as IncludeSubHeaderEntries lays them out.
-                    // The loop's own i++ then moves past the header, so a group of 3 at i=4
-                    // resumes at i=9.
-                    i = i + accountGroupList.Count + 1;
+                    // The loop's own i++ then moves to the next row, so a group of 3 at i=4
+                    // resumes at i=8.
+                    i = i + accountGroupList.Count;
                 }
                 else
                 {
@@ -452,14 +452,13 @@ namespace WindowsApplication_GL.Presentation_Layer
 		}
 
 		/// <summary>
-		/// Negative values use the custom format "(F1", which yields an opening bracket followed by
-		/// a one-decimal value.
+		/// Negative values are shown in brackets with one decimal, e.g. -12.5 gives (12.5).
 		/// </summary>
 		private string setPercentageBracket(decimal amount) {
 			if (amount < Decimal.Zero)
-				return amount.ToString("(F1");
+				return amount.ToString("0.0;(0.0)");
 			else if (hidePercentSign)
-				return amount.ToString("F1" + ")");
+				return amount.ToString("F1") + ")";
 			else
 				return amount.ToString("F1") + ") %";
 		}
