@@ -369,8 +369,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             string[] chosenReports = options.optionsChosen.Split('|');
 
-            // Dates and data are loaded once for all departments. Each department then filters
-            // allAccountsDataALL, and the DIVIDER rows are kept in every section.
+            // Dates and data are loaded for all departments, and again for the two-year option.
+            // Each department then filters allAccountsDataALL, and the DIVIDER rows are kept in
+            // every section.
             datesByPeriod = setPeriodDates(options);
             GetAllAccountDataNeededForReport(options);
             allAccountsData = allAccountsDataALL;
@@ -409,6 +410,10 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (chosenReport.Equals("OPTION B - Indicated Dates & 2x Prior Year Comparison"))
                 {
                     twoYearsPrior = true;
+                    options.idDept = -2;
+                    datesByPeriod = setPeriodDates(options);
+                    GetAllAccountDataNeededForReport(options);
+                    allAccountsData = allAccountsDataALL;
                     reportNameTwentyEightHundred = "Profit And Loss (2x Year Comparative)";
                     reportFileName = "ProfitAndLossComp2x";
                     reportFileXmlTwentyEightHundred = reportPath + reportFileName + ".xml";
@@ -639,7 +644,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // shifted back one year.
             if (startOfYear == options.startDate.Value)
             {
-                int fullYearEndYear = options.startDate.Value.Year - 1;
+                int fullYearEndYear = options.endDate.Value.Year - 1;
                 // The day is clamped to the month length of the prior year. For example, an end
                 // date of 29 Feb 2024 becomes 28 Feb 2023, which avoids the exception the DateTime
                 // constructor would throw.
