@@ -332,13 +332,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 else
                 {
                     DateTime dtInventoryStart = new DateTime(options.startDate.Value.Year, 1, 1);
-                    // This branch covers start months 2 to 12, so Month - 1 is at least 1. The
-                    // period end is the last day of the previous month, which assumes the period
-                    // starts on day 1.
-                    DateTime dtInventoryEnd = new DateTime(options.startDate.Value.Year,
-                                                           options.startDate.Value.Month - 1,
-                                                           DateTime.DaysInMonth(options.startDate.Value.Year,
-                                                                                options.startDate.Value.Month - 1));
+                    // This branch covers start months 2 to 12. The period end is the day before
+                    // the start date.
+                    DateTime dtInventoryEnd = options.startDate.Value.AddDays(-1);
                     List<ReportPLTable> subsetInventoryAcctEntries = inventoryEntriesYTD.FindAll(x => x.entryDate.Value >= dtInventoryStart &&
                                                                                                       x.entryDate.Value <= dtInventoryEnd);
 
