@@ -96,7 +96,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     entries.Add(skipLineEntry);
 
                     // Move the index to skip to the next group.
-                    i = i + sortedSubAccounts.Count + 1;
+                    i = i + sortedSubAccounts.Count;
                 }
                 else
                 {
