@@ -105,8 +105,9 @@ namespace WindowsApplication_GL.Presentation_Layer
         int setNextIndex(List <ChartOfAccountsTable> accounts, float accountConsolidateThru)
         {
             float accountNumber = 0f;
-            // Returns the first account whose number is at or above the consolidate-thru number.
-            // For sorted accounts, that is the last account folded into the consolidated total.
+            // Finds the first account whose number is at or above the consolidate-thru number.
+            // For sorted accounts, that is the last account folded into the consolidated total
+            // when its number equals the consolidate-thru number; otherwise it is the one before.
             int index = accounts.FindIndex(delegate(ChartOfAccountsTable coa)
             {
                 return coa.accountNumber >= accountConsolidateThru;
@@ -134,6 +135,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 if (index == -1) return accounts.Count();
                 else return index - 1;
             }
+            if (accounts[index].accountNumber > accountConsolidateThru) return index - 1;
             return index;
         }
 
@@ -607,10 +609,9 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// <returns>String representation of percentage</returns>
         string setPercentageBracket(decimal amount)
         {
-            // The "%" custom format multiplies the value by 100. So a negative amount here is
-            // shown as a scaled percentage: -0.5 becomes "(50.00%)". Non-negative amounts are not
-            // scaled.
-            if (amount < 0m) return amount.ToString("#,##0.00%;(#,##0.00%)");
+            // The "%" is quoted as a literal, so a negative amount is not scaled: -0.5 becomes
+            // "(0.50%)". Non-negative amounts are not scaled either.
+            if (amount < 0m) return amount.ToString("#,##0.00'%';(#,##0.00'%')");
             else if (hidePercentSign)
                 return amount.ToString("#,##0.00;(#,##0.00)");
             else return amount.ToString("#,##0.00;(#,##0.00)") + "%";
