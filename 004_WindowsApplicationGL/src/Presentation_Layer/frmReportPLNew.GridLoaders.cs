@@ -183,7 +183,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                       : chartOfAccountsTable.accountConsolidateThru < 0.0f ? -1f : chartOfAccountsTable.accountConsolidateThru;
 
                 // Calculate percentages
-                Decimal fromToPercent = this.plRange.Any<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0))
+                Decimal fromToPercent = this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.fromToAccountTotal)) != 0M
                     ? (fromToAccountTotal != 0M
                         ? fromToAccountTotal / this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.fromToAccountTotal))
                         : 0M) * 100M
@@ -191,7 +191,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 // Current-year percent uses the same account 5080 row in plRange, but divides by
                 // its ytdAccountTotal.
-                Decimal ytdPercent = this.plRange.Any<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0))
+                Decimal ytdPercent = this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.ytdAccountTotal)) != 0M
                     ? (ytdAccountTotal != 0M
                         ? ytdAccountTotal / this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.ytdAccountTotal))
                         : 0M) * 100M
@@ -414,13 +414,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                       : chartOfAccountsTable.accountConsolidateThru < 0.0f ? -1f : chartOfAccountsTable.accountConsolidateThru;
 
                 // Calculate percentages
-                Decimal fromToPercent = this.plRange.Any<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0))
+                Decimal fromToPercent = this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.fromToAccountTotal)) != 0M
                     ? (fromToAccountTotal != 0M
                         ? fromToAccountTotal / this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.fromToAccountTotal))
                         : 0M) * 100M
                     : 0M;
 
-                Decimal ytdPercent = this.plRange.Any<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0))
+                Decimal ytdPercent = this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.ytdAccountTotal)) != 0M
                     ? (ytdAccountTotal != 0M
                         ? ytdAccountTotal / this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i => (double)i.accountNumber == 5080.0)).Sum<ReportPLTable>((Func<ReportPLTable, Decimal>)(i => i.ytdAccountTotal))
                         : 0M) * 100M
@@ -562,7 +562,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // gives 5.
                     if (num11 > 0.0M)
                     {
-                        num12 = num10 / num11 * 100M;
+                        num12 = num8 / num11 * 100M;
                     }
                     Decimal num14 = 0M;
                     if (num9 > 0M)
@@ -741,7 +741,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 num10 = num8 / num6 * 100M;
                 if (num8 != 0M)
-                    num14 = num7 / num8 / 100M;
+                    num14 = num7 / num8 * 100M;
             }
             this.gPLAccounts.Rows.Add(new object[21]
             {
@@ -911,7 +911,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     num9 = num7 / num5 * 100M;
                     if (num7 != 0M)
-                        num13 = num6 / num7 / 100M;
+                        num13 = num6 / num7 * 100M;
                 }
                 this.gPLAccounts.Rows.Add(new object[21]
                 {
