@@ -83,8 +83,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // dropped. A row with either column filled is kept.
                     plFields.RemoveAll(delegate (ReportPLTable r) { return string.IsNullOrEmpty(r.fromToAccountTotalStr) && string.IsNullOrEmpty(r.ytdAccountTotalStr); });
                     ReportPLTable totalSpace = new ReportPLTable();
-                    totalSpace.fromToAccountTotalStr = "Description                                                                             14-Mar-2014                                                      14-Feb-2014                                                               Journey                                                              Journey";
-                    totalSpace.ytdAccountTotalStr = "YTD                                               2014                                                                         2014                                                             2013";
+                    totalSpace.fromToAccountTotalStr = @"                                                                           -------------                                                                -------------                                                         --------------                                                      --------------";
+                    totalSpace.ytdAccountTotalStr = @"                                               -------------                                                                    -------------                                                    --------------";
                     plFields.Add(totalSpace);
                     ReportPLTable total = new ReportPLTable();
                     total.accountName = spaceOne + "Total " + subTotal;
@@ -191,7 +191,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // 2014 sums entries from 1 Jan 2014 through 31 Mar 2014 and adds the opening
                     // units.
                     inventoryEndDate = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month - 1, DateTime.DaysInMonth(options.startDate.Value.Year, options.startDate.Value.Month - 1));
-                    List<ReportPLTable> invEntries = inventoryEntriesYTD.FindAll(delegate (ReportPLTable r) { return r.accountNumber == inventoryInfo.id && r.aeTimeStamp >= inventoryStartDate && r.aeTimeStamp <= inventoryEndDate; });
+                    List<ReportPLTable> invEntries = (inventoryEntriesYTD ?? new List<ReportPLTable>()).FindAll(delegate (ReportPLTable r) { return r.accountNumber == inventoryInfo.id && r.aeTimeStamp >= inventoryStartDate && r.aeTimeStamp <= inventoryEndDate; });
                     beginningInventory.fromToAccountTotal = invEntries.Sum(p => p.units) + openingUnitBalance;
                 }
             }
@@ -207,7 +207,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // The window begins at the start of the financial year that contains the end
                     // date.
                     DateTime inventoryStartDate = GetStartOfFinancialYear(options.endDate.Value, yearEnd + 1);
-                    DateTime inventoryEndDate = new DateTime(2020, 1, 1);
+                    DateTime inventoryEndDate = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month, 1).AddDays(-1);
                     if (yearEnd == 1)
                     {
                         if (options.startDate.Value.Month == 1)
@@ -215,7 +215,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         else
                             inventoryEndDate = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month - 1, DateTime.DaysInMonth(options.startDate.Value.Year, options.startDate.Value.Month - 1));
                     }
-                    List<ReportPLTable> invEntries = inventoryEntriesYTD.FindAll(delegate (ReportPLTable r) { return r.accountNumber == inventoryInfo.id && r.aeTimeStamp >= inventoryStartDate && r.aeTimeStamp <= inventoryEndDate; });
+                    List<ReportPLTable> invEntries = (inventoryEntriesYTD ?? new List<ReportPLTable>()).FindAll(delegate (ReportPLTable r) { return r.accountNumber == inventoryInfo.id && r.aeTimeStamp >= inventoryStartDate && r.aeTimeStamp <= inventoryEndDate; });
                     beginningInventory.fromToAccountTotal = invEntries.Sum(p => p.units) + openingUnitBalance;
                 }
             }
