@@ -135,7 +135,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Steps one calendar month at a time while keeping the day of the start date, so a
                 // start of 01/31 goes to 02/28 (or 02/29) and then stays on that day for later
                 // months.
-                while (startDate <= options.endDate.Value)
+                while (new DateTime(startDate.Year, startDate.Month, 1) <= options.endDate.Value)
                 {
                     vendorActivitiesEntriesForReportEachEntry = vendorActivitiesEntries.FindAll(
                         delegate (ReportVendorActivityTable i)
@@ -275,13 +275,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                     delegate (ReportVendorActivityTable i)
                     {
                         return (
-                             i.accountCredited == creditAcct
+                             i.accountCredited == creditAcct && i.accountDebited != debitAcct
                                );
                     }
                 );
 
                 // Debit matches come first and credit matches after; the date sort further down
-                // merges them, and an entry that matches both passes is listed twice.
+                // merges them, and an entry that matches both passes is listed once, with the debit matches.
                 vendorActivitiesTemp = new List<ReportVendorActivityTable>();
                 if (vendorActivitiesTempDebit.Count > 0)
                     vendorActivitiesTemp.AddRange(vendorActivitiesTempDebit);
