@@ -206,7 +206,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             entryTitle.type = "HeaderDate";
             vendorActivityEntries.Add(entryTitle);
 
-            DateTime startDate = options.startDate.Value;
+            DateTime startDate = new DateTime(options.startDate.Value.Year, options.startDate.Value.Month, 1);
 
             if (vendorActivitiesFoundEntries.Count > 0)
             {
@@ -321,11 +321,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                 tempVendorActivityEntries1 = glc.populateVendorActivityTable(options);
                 tempVendorActivityEntries1 = tempVendorActivityEntries1.FindAll(i => i.accountDebited == debitAcct);
 
-                // After this step both account numbers in options equal creditAcct. Any later call
-                // reuses the mutated options.
+                // This step sets both account numbers in options to creditAcct for this query.
+                // They are restored afterwards so later calls see the original options.
                 options.startAccountNumber = creditAcct;
                 options.endAccountNumber = options.startAccountNumber;
                 tempVendorActivityEntries2 = glc.populateVendorActivityTable(options);
+                options.startAccountNumber = debitAcct;
+                options.endAccountNumber = creditAcct;
                 tempVendorActivityEntries2 = tempVendorActivityEntries2.FindAll(i => i.accountCredited == creditAcct);
 
                 vendorActivityEntries = new List<ReportVendorActivityTable>();
