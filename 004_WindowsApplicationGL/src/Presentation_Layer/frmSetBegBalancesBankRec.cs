@@ -291,9 +291,8 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             GLMasterTable entry = null;
             decimal openingBalances = 0;
-            // Department 0 with departments present sums every department's balance and leaves
-            // idMaster at 0. For example, 100 and 250 in two departments show 350 with master id
-            // 0, so a save adds a new entry.
+            // Department 0 with departments present reads the entry stored under department 0,
+            // the key GetEntries writes for it, so a save updates that entry instead of adding one.
             if (idDept == 0)
             {
                 if (depts.Count == 0)
@@ -305,9 +304,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else
                 {
-                    // use all beginning balances of the account for the year (== all departments)
-                    openingBalances = masterEntries.FindAll(i => i.beginningYear == year &&
-                   i.idChartOfAccounts == idCoa && i.openingBalance != 0).Sum(i => i.openingBalance);
+                    // use the beginning balance of the account stored for all departments (department 0)
+                    entry = masterEntries.Find(i => i.beginningYear == year &&
+                   i.idChartOfAccounts == idCoa && i.idDepartment == 0 && i.openingBalance != 0);
                 }
             }
             else if (idDept == -2)
