@@ -91,9 +91,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 				txtEnterNewCOADate.Select(0, month[0].Length);
 				return true;
 			}
-			// month[1] exists only if the text contains '/'; input with no slash that passes the
-			// month check, such as "5", makes this index throw.
-			if (isYearInvalid(month[1]))
+			// month[1] exists only if the text contains '/'; input with no slash, such as "5",
+			// skips the year check.
+			if (month.Length > 1 && isYearInvalid(month[1]))
 			{
 			}
 
