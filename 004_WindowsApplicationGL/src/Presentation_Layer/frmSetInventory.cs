@@ -317,9 +317,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 inventoryOpeningBal = glc.populateOpeningBalanceFromGLMaster(((DateTime)dateAsOfDate.Value).Year, inventoryChart.id, null);  
             else
             {
-                // The combo is matched against departmentID, the ValueMember, while its display
-                // text is departmentName; matching relies on the combo's Text holding the id.
-                MainDepartmentsTable dept = depts.Find(i => i.departmentID == cmbDept.Text);
+                // The combo's Text shows departmentName, the DisplayMember, so it is matched
+                // against the name as well as against departmentID.
+                MainDepartmentsTable dept = depts.Find(i => i.departmentID == cmbDept.Text || i.departmentName == cmbDept.Text);
                 if (dept != null)
                 {
                     deptId = dept.id;
@@ -411,7 +411,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             else
             {
-                MainDepartmentsTable dept = depts.Find(i => i.departmentID == cmbDept.Text);
+                MainDepartmentsTable dept = depts.Find(i => i.departmentID == cmbDept.Text || i.departmentName == cmbDept.Text);
                 if (dept != null)
                     idDept = dept.id;
                 else
@@ -501,7 +501,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (dept.Equals(string.Empty))
                 return true;
 
-            var deptData = depts.Find(i => i.departmentID == dept);
+            var deptData = depts.Find(i => i.departmentID == dept || i.departmentName == dept);
             if (deptData == null)
                 return false;
             else
