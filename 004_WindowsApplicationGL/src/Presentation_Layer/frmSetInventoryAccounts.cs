@@ -533,10 +533,6 @@ namespace WindowsApplication_GL.Presentation_Layer
             // verifyFormFail has already shown its own warning and moved focus, so a plain return
             // leaves the dialog open for correction.
             if (verifyFormFail()) return;
-
-            // This runs before the confirmation prompt, so every account currently typed 10 has
-            // been reset to 0 whether the user then answers Yes or No.
-            updateOldInventoryAccts();
             
             DialogResult dr = showsAccountsSelected();
 
@@ -544,6 +540,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // Saving happens only after a Yes, and the dialog closes with OK only once all
                 // three accounts have been written.
+                updateOldInventoryAccts();
                 saveInventoryHandler();
                 this.DialogResult = DialogResult.OK;
                 this.Close();
@@ -557,13 +554,13 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private bool inRange(C1.Win.C1List.C1Combo cmb, GLGroupChartOfAccountsTable groupName)
         {
-            // This throws on non-numeric text, so callers pass only combos whose text is known to
-            // be non-empty.
-            float acctNum = float.Parse(cmb.Text);
+            // Text that does not parse as a number fails the range check and shows the warning.
+            float acctNum;
+            bool parsed = float.TryParse(cmb.Text, out acctNum);
             string groupRange = groupName.headerName + ":\n\n" + (groupName.headerAccount + 1).ToString()
                                     + "  thru  " + (groupName.totalAccount - 1).ToString() + "\n";
 
-            if (acctNum > groupName.headerAccount && acctNum < groupName.totalAccount)
+            if (parsed && acctNum > groupName.headerAccount && acctNum < groupName.totalAccount)
             {
                 return true;
             }
