@@ -504,7 +504,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 					setInventoryCurrentBalance();
 					txtSetEndingBalance.Focus();
 				}
-				if (txtSetEndingBalance.Text == string.Empty)
+				decimal endingBalance;
+				if (txtSetEndingBalance.Text == string.Empty || !decimal.TryParse(txtSetEndingBalance.Text, out endingBalance))
 				{
 					MessageBox.Show("Please Enter Set-Ending-Balance",
 						"GENEVA Verification",
