@@ -47,6 +47,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             if (gcoas.Count == 0)
             {
                 MessageBox.Show("No hay cuentas disponibles.\nPor favor, coloque éste registro en cero.", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                coas = new List<ChartOfAccountsTable>();
                 return;
             }
 
