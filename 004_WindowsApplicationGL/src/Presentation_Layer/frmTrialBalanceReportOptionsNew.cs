@@ -331,15 +331,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             userOptions.endDate = (DateTime)dateAsOf.Value;
 
             // The combo displays departmentID, so the two synthetic rows show as "BS" and "INC"
-            // and the "Balance Sheet" and "Income Statement" tests only match text typed by hand;
-            // "BS" or "INC" falls through to the lookup below and takes the id of the synthetic
-            // row.
+            // and are matched on those codes as well as on their names.
             if ((cmbDept.Text == "** All **") ||
                 (cmbDept.Text == String.Empty))
                 userOptions.idDept = 0;
-            else if (cmbDept.Text == "Balance Sheet")
+            else if (cmbDept.Text == "Balance Sheet" || cmbDept.Text == "BS")
                 userOptions.idDept = -2;
-            else if (cmbDept.Text == "Income Statement")
+            else if (cmbDept.Text == "Income Statement" || cmbDept.Text == "INC")
                 userOptions.idDept = -1;
             else
             {
