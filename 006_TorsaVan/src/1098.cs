@@ -116,7 +116,8 @@ namespace TorsaVan
                 //Not Same Incorrect
                 toSend.e1098_DetailPropAddrSameBorrowerAddrInd = "";
                 //Incorrectly formed check
-                if ((current1099.Field8 != "" || current1099.Field10 != "" || current1099.Field11 != "" || current1099.Field12 != "") && !current1099.Field9.Contains(","))
+                if ((current1099.Field8 != "" || current1099.Field10 != "" || current1099.Field11 != "" || current1099.Field12 != "") && !current1099.Field9.Contains(",")
+                    && !(!string.IsNullOrEmpty(current1099.Field8) && !string.IsNullOrEmpty(current1099.Field9) && !string.IsNullOrEmpty(current1099.Field10)))
                 {
                     if (!string.IsNullOrEmpty(current1099.Field8))
                     {
