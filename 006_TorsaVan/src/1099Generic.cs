@@ -304,7 +304,7 @@ namespace TorsaVan
                 //employee federal id must exist and should be valid
                 string employeeSSN = amdDal.StringDecrypt(employee.SSN, pb.flipFlop);
                 employeeSSN = strUtilities.replaceCharacter(employeeSSN);
-                if (employeeSSN != "" || employeeSSN.Length == 11)
+                if (employeeSSN != "" && employeeSSN.Replace("-", "").Length == 9)
                 {
                     // Dashes are removed so the TIN is sent as plain digits, for example
                     // 123-45-6789 becomes 123456789.
@@ -366,7 +366,8 @@ namespace TorsaVan
                     newErr.Error = "Missing state name for " + employee.FName + " " + employee.LName + ". Address is required for all payees.";
                     errList.Add(newErr);
                 }
-                if (addressInfo.zip != "" || addressInfo.zip.Length == 5 || addressInfo.zip.Length == 9)
+                string employeeZip = addressInfo.zip.Replace("-", "").Replace(" ", "");
+                if (employeeZip != "" && (employeeZip.Length == 5 || employeeZip.Length == 9))
                 {
                     // GetZip formats the ZIP for the service, which needs the 5+4 form.
                     _Generic.DetailRecepientZIPCd = validator.GetZip(addressInfo.zip); //service retun incorrect message if 5+4 format is not used. EX- 94085
