@@ -182,14 +182,14 @@ namespace TorsaVan
             dWork = 0;
             strWork = xu.getDE9Field(de9File, "//de9:RateInformation/de9:Rate1", 1, "de9", "de9");
             dWork = Convert.ToDecimal(strWork == "" ? "000.00" : strWork);
-            // The DE9 rate is divided by 100; for example "3.40" becomes 0.034, which "F" rounds
-            // to "0.03".
+            // The DE9 rate is divided by 100 and written without rounding; for example "3.40"
+            // becomes "0.034".
             dWork = dWork / 100;
-            strWork = dWork.ToString("F");
+            strWork = dWork.ToString("0.############################");
 
             SuperString ssU = new SuperString(strWork);
-            // Keeps at most the last six characters, which only shortens values of 100 or more
-            // after division.
+            // Keeps at most the last six characters, which shortens a rate with more than four
+            // decimal places after division, such as "0.03125".
             strWork = ssU.Right(6);
             ca.strUITaxRate = strWork.ToString();
             strWork = "";
@@ -227,7 +227,7 @@ namespace TorsaVan
             dWork = Convert.ToDecimal(strWork == "" ? "000.00" : strWork);
             // The training tax rate is scaled and trimmed the same way as the UI rate.
             dWork = dWork / 100;
-            strWork = dWork.ToString("F");
+            strWork = dWork.ToString("0.############################");
 
             SuperString ssE = new SuperString(strWork);
             strWork = ssE.Right(6);
@@ -252,7 +252,7 @@ namespace TorsaVan
             // the same way as Rate1.
             dWork = Convert.ToDecimal(strWork == "" ? "000.00" : strWork);
             dWork = dWork / 100;
-            strWork = dWork.ToString("F");
+            strWork = dWork.ToString("0.############################");
 
             SuperString ssD = new SuperString(strWork);
             strWork = ssD.Right(6);
