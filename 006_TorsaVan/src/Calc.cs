@@ -316,11 +316,9 @@ namespace TorsaVan
                                     if (pay.TaxMethod == "Exempt")
                                     {
                                         totFICAWages = totFICAWages + pay.TotalAmount;
-                                        totFICAWages = totFICAWages + pay.TotalAmount;
                                     }
                                     else
                                     {
-                                        totFICAWages = totFICAWages + pay.TotalAmount;
                                         totFICAWages = totFICAWages + pay.TotalAmount;
                                     }
                                 }
@@ -348,8 +346,7 @@ namespace TorsaVan
                             {
                                 if (checkPayTypeFlag(strCompId, Convert.ToString(pay.PayTypeID)))
                                 {
-                                    totFICAWages = totFICAWages + pay.TotalAmount;
-                                    totFICAWages = totFICAWages + pay.TotalAmount;
+                                    totFICAYearWages = totFICAYearWages + pay.TotalAmount;
                                 }
                             }
                             else
@@ -358,20 +355,15 @@ namespace TorsaVan
                                 {
                                     if (pay.TaxMethod == "Exempt")
                                     {
-                                        totFICAWages = totFICAWages + pay.TotalAmount;
-                                        totFICAWages = totFICAWages + pay.TotalAmount;
+                                        totFICAYearWages = totFICAYearWages + pay.TotalAmount;
                                     }
                                     else
                                     {
-                                        totFICAWages = totFICAWages + pay.TotalAmount;
-                                        totFICAWages = totFICAWages + pay.TotalAmount;
+                                        totFICAYearWages = totFICAYearWages + pay.TotalAmount;
                                     }
                                 }
                             }
                         }
-                        // The running yearly total grows by the current quarter amount after each
-                        // matching pay row.
-                        totFICAYearWages = totFICAYearWages + totFICAWages;
                     }
                 });
             });
