@@ -131,9 +131,8 @@ namespace TorsaVan
                 TempData.e1099INT_DetailFATCAFilingRequirementInd = "";
             }
 
-            // A null Field2 also passes this test and then throws on TrimStart. An empty Field2
-            // leaves the routing number null instead of empty.
-            if (current1099.Field2 != "")
+            // A null or empty Field2 leaves the routing number null instead of empty.
+            if (!string.IsNullOrEmpty(current1099.Field2))
             {
                 // Only spaces are trimmed here. Tabs or other whitespace stay in the value.
                 TempData.e1099INT_DetailPayerRoutingTransitNum = current1099.Field2.TrimStart(' ');
@@ -142,7 +141,7 @@ namespace TorsaVan
 
             // This CUSIP is set only in this overload; the overload with the correction flags
             // never fills it.
-            if (current1099.Field15 != "")
+            if (!string.IsNullOrEmpty(current1099.Field15))
             {
                 TempData.e1099INT_DetailTaxExemptTaxCreditBondCUSIPNum = current1099.Field15.TrimStart(' ');
                 TempData.e1099INT_DetailTaxExemptTaxCreditBondCUSIPNum = TempData.e1099INT_DetailTaxExemptTaxCreditBondCUSIPNum.TrimEnd(' ');
@@ -229,9 +228,9 @@ namespace TorsaVan
                 TempData.e1099INT_DetailBondPremiumAmt = "0.00";
                 TempData.e1099INT_DetailTreasuryObligBondPremiumAmt = "0.00";
                 TempData.e1099INT_DetailTaxExemptBondPremiumAmt = "0.00";
-                // Both checkbox indicators get "0.00" in this branch, not "X" or an empty string.
-                TempData.e1099INT_DetailSecondTINNoticeInd = "0.00";
-                TempData.e1099INT_DetailFATCAFilingRequirementInd = "0.00";
+                // Both checkbox indicators are left blank in this branch.
+                TempData.e1099INT_DetailSecondTINNoticeInd = "";
+                TempData.e1099INT_DetailFATCAFilingRequirementInd = "";
                 TempData.e1099INT_DetailPayerRoutingTransitNum = current1099.Field2;
             }
             else
@@ -270,7 +269,7 @@ namespace TorsaVan
                 }
 
                 // Same as the first overload: when Field2 is empty, the routing number stays null.
-                if (current1099.Field2 != "")
+                if (!string.IsNullOrEmpty(current1099.Field2))
                 {
                     TempData.e1099INT_DetailPayerRoutingTransitNum = current1099.Field2.TrimStart(' ');
                     TempData.e1099INT_DetailPayerRoutingTransitNum = TempData.e1099INT_DetailPayerRoutingTransitNum.TrimEnd(' ');
