@@ -157,7 +157,7 @@ namespace TorsaVan
             _1099misc.e1099MISC_DetailFishPurchasedForResaleAmt = validator.Get1099AmountValue(current1099.Field23, companyID, ref errorlist);
             _1099misc.e1099MISC_DetailSection409ADeferralsAmt = validator.Get1099AmountValue(current1099.Field13, companyID, ref errorlist);
             _1099misc.e1099MISC_DetailNonqlfyDeferredCompensationAmt = validator.Get1099AmountValue(current1099.Field15, companyID, ref errorlist);
-            _1099misc.e1099MISC_DetailCashTipsAmt = validator.Get1099AmountValue(current1099.Field15, companyID, ref errorlist);
+            _1099misc.e1099MISC_DetailCashTipsAmt = validator.Get1099AmountValue(current1099.Field23, companyID, ref errorlist);
             // The occupation codes are set only when the source field has text. Otherwise they
             // keep whatever default _1099MISCdata gives them. Only space characters are stripped,
             // so "  12 " becomes "12" but tabs remain.
@@ -398,7 +398,7 @@ namespace TorsaVan
                 _1099misc.e1099MISC_DetailFishPurchasedForResaleAmt = validator.Get1099AmountValue(current1099.Field23, companyID, ref errorlist);
                 _1099misc.e1099MISC_DetailSection409ADeferralsAmt = validator.Get1099AmountValue(current1099.Field13, companyID, ref errorlist);
                 _1099misc.e1099MISC_DetailNonqlfyDeferredCompensationAmt = validator.Get1099AmountValue(current1099.Field15, companyID, ref errorlist);
-                _1099misc.e1099MISC_DetailCashTipsAmt = validator.Get1099AmountValue(current1099.Field15, companyID, ref errorlist);
+                _1099misc.e1099MISC_DetailCashTipsAmt = validator.Get1099AmountValue(current1099.Field23, companyID, ref errorlist);
                 if (!string.IsNullOrEmpty(current1099.Field24))
                 {
                     _1099misc.e1099MISC_DetailTreasuryTippedOccupationCd1 = current1099.Field24;
