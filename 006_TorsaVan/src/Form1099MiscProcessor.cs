@@ -49,6 +49,7 @@ namespace TorsaVan
         /// </summary>
         private void ProcessMISCDetails(Main1099 e1099obj,ref List<ErrorUtilities> errorlist)
         {
+            genData = new GenericFormData();
             
 
             if(e1099obj.Payroll == true)
@@ -64,10 +65,9 @@ namespace TorsaVan
                 genData.DetailRecepientPersonFirstNm = emp.FName;
                 genData.DetailRecepientPersonMiddleNm = emp.MInitial;
                 genData.DetailRecepientPersonLastNm = emp.LName;
-                // Substring(0, 4) throws ArgumentOutOfRangeException when the last name is shorter
-                // than four characters or null, so this path requires a last name of at least four
-                // characters.
-                genData.DetailRecepientPersonNameControlTxt = genData.DetailRecepientPersonLastNm.Substring(0, 4);
+                // The name control is the first four characters of the last name, or the whole
+                // last name when it is shorter.
+                genData.DetailRecepientPersonNameControlTxt = NameControl(genData.DetailRecepientPersonLastNm);
                 genData.DetailRecepientAddressLine1 = validator.GetAddressOrCity(ad.address1);
                 genData.DetailRecepientCityNm = validator.GetAddressOrCity(ad.city);
                 genData.DetailRecepientStateAbbreviationCd = ad.state;
@@ -83,8 +83,8 @@ namespace TorsaVan
                 String tin = amdDal.StringDecrypt(vd.FederalID, pb.flipFlop);
 
                 // When the decrypted vendor ID is empty, no recipient, TIN or address fields are
-                // written. genData then keeps whatever the previous payee set, because it is a
-                // shared field rather than a per-call object.
+                // written. genData is renewed at the start of each call, so those fields stay
+                // empty rather than keeping the previous payee's values.
                 if (tin != "")
                 {
                     // A hyphen at index 2 is read as the business-ID layout. For example,
@@ -95,9 +95,9 @@ namespace TorsaVan
                         genData.DetailRecepientTINSubmittedTypeCD = "FEIN";
                         genData.DetailRecepientTIN = tin.Replace("-","");
                         genData.DetailPrevSubmittedBusinessNameLineTxt1 = validator.GetBusinessName(vd.VendorName);
-                        // The name control comes from the business name after GetBusinessName. It
-                        // needs at least four characters, or Substring throws.
-                        genData.DetailRecepientPersonNameControlTxt = genData.DetailPrevSubmittedBusinessNameLineTxt1.Substring(0, 4);
+                        // The name control comes from the business name after GetBusinessName. A
+                        // name shorter than four characters is used whole.
+                        genData.DetailRecepientPersonNameControlTxt = NameControl(genData.DetailPrevSubmittedBusinessNameLineTxt1);
 
 
                     }
@@ -112,8 +112,8 @@ namespace TorsaVan
                         genData.DetailRecepientPersonMiddleNm = "";
                         genData.DetailRecepientPersonFirstNm = validator.GetFirstName(vd.VendorName);
                         // The name control here comes from the last name parsed out of VendorName.
-                        // It needs at least four characters, or Substring throws.
-                        genData.DetailRecepientPersonNameControlTxt = genData.DetailRecepientPersonLastNm.Substring(0, 4);
+                        // A last name shorter than four characters is used whole.
+                        genData.DetailRecepientPersonNameControlTxt = NameControl(genData.DetailRecepientPersonLastNm);
                         
                     }
 
@@ -168,33 +168,39 @@ namespace TorsaVan
             StringUtilities strutil = new StringUtilities();
 
             // Field17 is expected to hold a two-letter state code followed by the state ID number.
-            // For example, "CA123456" gives ID "123456". Substring(0, 2) throws when Field17 is
-            // null or shorter than two characters.
-            if (StateValidator.IsValidStateAbbreviation(e1099obj.Field17.Substring(0, 2)) == true)
+            // For example, "CA123456" gives ID "123456". A Field17 that is null or shorter than
+            // two characters adds no state entry.
+            if (e1099obj.Field17 != null && e1099obj.Field17.Length >= 2 && StateValidator.IsValidStateAbbreviation(e1099obj.Field17.Substring(0, 2)) == true)
             {
                 Form1099StateEntry state = new Form1099StateEntry();
-                // This stores the whole Field17, including the ID digits, not just the first two
-                // characters that were checked.
-                state.DetailStateAbbreviationCd = e1099obj.Field17;
+                // This stores only the first two characters, the state code that was checked.
+                state.DetailStateAbbreviationCd = e1099obj.Field17.Substring(0, 2);
                 state.DetailStateidNum = e1099obj.Field17.Substring(2); 
                 state.DetailStateTaxWithheldAmt = validator.Get1099AmountValue(e1099obj.Field16,Company_Id, ref errorlist);
                 state.DetailStateIncomeAmt = validator.Get1099AmountValue(e1099obj.Field18, Company_Id, ref errorlist);
+                state_list.Add(state);
                
             }
 
             // This repeats the first state block for the second state slot: Field20 holds the code
             // and ID, Field19 holds tax withheld and Field21 holds income. The same two-character
-            // length precondition applies.
-            if (StateValidator.IsValidStateAbbreviation(e1099obj.Field20.Substring(0, 2)) == true)
+            // length check applies.
+            if (e1099obj.Field20 != null && e1099obj.Field20.Length >= 2 && StateValidator.IsValidStateAbbreviation(e1099obj.Field20.Substring(0, 2)) == true)
             {
                 Form1099StateEntry state = new Form1099StateEntry();
-                state.DetailStateAbbreviationCd = e1099obj.Field20;
+                state.DetailStateAbbreviationCd = e1099obj.Field20.Substring(0, 2);
                 state.DetailStateidNum = e1099obj.Field20.Substring(2);
                 state.DetailStateTaxWithheldAmt = validator.Get1099AmountValue(e1099obj.Field19, Company_Id, ref errorlist);
                 state.DetailStateIncomeAmt = validator.Get1099AmountValue(e1099obj.Field21, Company_Id, ref errorlist);
+                state_list.Add(state);
             }
 
 
+        }
+
+        private static string NameControl(string name)
+        {
+            return name.Length > 4 ? name.Substring(0, 4) : name;
         }
 
         /// <summary>
