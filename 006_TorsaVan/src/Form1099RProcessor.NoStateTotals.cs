@@ -44,13 +44,13 @@ namespace TorsaVan
 
         /// <summary>
         /// True when the input holds any character other than digits and '.', so "-5", "1,000" and
-        /// " 50" all count as invalid. Two dots still pass this check and then make float.Parse
-        /// throw. Callers skip empty strings before calling, and a null input would make
-        /// Regex.IsMatch throw.
+        /// " 50" all count as invalid, or when it does not parse as a number, such as "1.2.5".
+        /// Callers skip empty strings before calling, and a null input would make Regex.IsMatch
+        /// throw.
         /// </summary>
         private bool hasInvalidChar(String input)
         {
-            if (Regex.IsMatch(input, "[^0-9.]+"))
+            if (Regex.IsMatch(input, "[^0-9.]+") || !float.TryParse(input, out _))
             {
                 return true;
             }
@@ -189,8 +189,8 @@ namespace TorsaVan
             
 
 
-            // The parsed other-distribution percentage is computed and checked here, but it is
-            // never written to e1099R_DetailRcpntOthDistributionPct.
+            // The parsed other-distribution percentage is computed, checked and written to
+            // e1099R_DetailRcpntOthDistributionPct.
             float fileOther;
 
             if (current1099.Field12 != "")
@@ -217,6 +217,7 @@ namespace TorsaVan
             {
                 fileOther = 0;
             }
+            data.e1099R_DetailRcpntOthDistributionPct = fileOther.ToString("P0");
 
 
             float fileTotal;
@@ -486,7 +487,7 @@ namespace TorsaVan
                     else
                     {
                         // The same whole-number percent conversion applies here, for example "25"
-                        // becomes 0.25. This value is also unused.
+                        // becomes 0.25.
                         fileOther = float.Parse(current1099.Field12) / 100;
                     }
                 }
@@ -494,6 +495,7 @@ namespace TorsaVan
                 {
                     fileOther = 0;
                 }
+                data.e1099R_DetailRcpntOthDistributionPct = fileOther.ToString("P0");
 
 
                 float fileTotal;
