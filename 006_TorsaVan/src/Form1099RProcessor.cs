@@ -15,13 +15,13 @@ namespace TorsaVan
         private FormValidator validator = new FormValidator();
 
         /// <summary>
-        /// Only the start of the input is tested: an optional minus sign followed by a digit
-        /// passes, so "-3" and "12.5" pass, while a leading space, plus sign or letter fails.
+        /// The input must start with an optional minus sign followed by a digit and must parse
+        /// as a number, so "-3" and "12.5" pass, while a leading space, plus sign or letter fails.
         /// Returns true when the value should be reported as an error.
         /// </summary>
         private bool hasInvalidChar(string input)
         {
-            if (System.Text.RegularExpressions.Regex.IsMatch(input, "^-?[0-9]"))
+            if (System.Text.RegularExpressions.Regex.IsMatch(input, "^-?[0-9]") && float.TryParse(input, out _))
                 return false;
             else
                 return true;
