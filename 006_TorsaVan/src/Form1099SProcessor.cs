@@ -74,9 +74,9 @@ namespace TorsaVan
             if (current1099.Field1 != "")
             {
                 string dateCheck = validator.convertStringToDateNoTimeZoneType(current1099.Field1);
-                // A converted date containing "09" is treated as too old: the closing date is left
+                // A converted date whose year starts with "00" is treated as too old: the closing date is left
                 // empty and an error is logged, but the rest of the record is still filled.
-                if (dateCheck.Contains("09"))
+                if (dateCheck.StartsWith("00"))
                 {
                     data.e1099S_DetailClosingDt = "";
 
@@ -182,7 +182,7 @@ namespace TorsaVan
                 if (current1099.Field1 != "")
                 {
                     string dateCheck = validator.convertStringToDateNoTimeZoneType(current1099.Field1);
-                    if (dateCheck.Contains("09"))
+                    if (dateCheck.StartsWith("00"))
                     {
                         data.e1099S_DetailClosingDt = "";
                         ErrorUtilities errutil = new ErrorUtilities();
@@ -201,10 +201,10 @@ namespace TorsaVan
                 data.e1099S_DetailTotalGrossProceedsAmt = validator.Get1099AmountValue(current1099.Field2, companyID, ref errorlist);
                 if (current1099.Field3 != "")
                 {
-                    // Unlike the overload above, Field3 to Field5 are joined with no separator,
-                    // and the digital-asset, cash proceeds and acquired-date fields are not filled
+                    // As in the overload above, Field3 to Field5 are joined with commas, but unlike it
+                    // the digital-asset, cash proceeds and acquired-date fields are not filled
                     // here.
-                    data.e1099S_DetailAddressOrLegalDesc = current1099.Field3 + current1099.Field4 + current1099.Field5;
+                    data.e1099S_DetailAddressOrLegalDesc = current1099.Field3 + "," + current1099.Field4 + "," + current1099.Field5;
                 }
                 if (current1099.Field6 == "1")
                 {
