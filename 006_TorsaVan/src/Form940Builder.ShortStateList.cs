@@ -73,12 +73,11 @@ namespace TorsaVan
                 datalist.Add(data);
 
                 // A second document is counted when the credit reduction flag is exactly "N", when
-                // no single state is set and the multi-state flag is exactly "Y", or when the
+                // no single state is set and the multi-state flag is exactly "X", or when the
                 // single state is a credit-reduction state and the no-payments flag is set to
                 // something other than "Y". The flags read in createEmployerFile are turned from
-                // "Y" into "X", so those "Y" and "N" tests only match values stored in some other
-                // form.
-                if (data.strCreditReduction == ("N") || (data.strSingleStateCode == "" && data.strMultiStateContribution == "Y")
+                // "Y" into "X", so the multi-state test looks for "X".
+                if (data.strCreditReduction == ("N") || (data.strSingleStateCode == "" && data.strMultiStateContribution == "X")
                      || st.checkCreditReductionState(data.strSingleStateCode.ToString()) && data.strNoPayments != ("Y") && data.strNoPayments != null)
                 {
                     documentCount += 1;
@@ -237,9 +236,11 @@ namespace TorsaVan
                 temp = temp.Replace(" ", "");
                 temp = temp.Replace("-", "");
                 temp = temp.Replace(",", "");
+                temp = temp.Replace(".", "");
+                temp = temp.Replace("’", "");
 
                 SuperString x_businessname = new SuperString(temp);
-                // This branch keeps periods and apostrophes, so "J.B. Co" gives "J.B." rather than
+                // This branch also removes periods and curly apostrophes, so "J.B. Co" gives
                 // "JBCo".
                 data.strBusinessNameControl = x_businessname.Left(4);
             }
