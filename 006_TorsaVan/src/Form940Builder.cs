@@ -127,9 +127,9 @@ namespace TorsaVan
 
 				if ((data.strCreditReduction == "1") && (data.strSingleStateCode != "" || data.strMultiStateContribution == "1"))
 				{
-					// Only the single-state code is tested here. A company that reached this block
-					// through the multi-state flag alone passes an empty code to the check.
-					if (TextHelper.checkCreditReductionState(data.strSingleStateCode.ToString()) && data.strNoPayments != "1" && data.strNoPayments != null)
+					// The single-state code is tested when present. A company that reached this block
+					// through the multi-state flag alone skips the state check.
+					if ((data.strSingleStateCode == "" || TextHelper.checkCreditReductionState(data.strSingleStateCode.ToString())) && data.strNoPayments != "1" && data.strNoPayments != null)
 					{
 						documentCount = documentCount + 1;
 						// The object was already added to datalist, so this overwrites the count
@@ -190,9 +190,9 @@ namespace TorsaVan
 			data.ReturnHeader94xstrDocumentId = System.DateTime.Now.ToString("HHmmsss");
 			data.IRS940strDocumentId = System.DateTime.Now.ToString("HHmmsss") + "CTC1";
 			data.IRSScheduleAstrDocumentId = System.DateTime.Now.ToString("HHmmsss") + "CTC2";
-			// Only the date part follows the clock. The time-and-offset suffix comes from a fixed
-			// DateTimeOffset, so it is the same on every return.
-			data.strElectronicPostmark = System.DateTime.Now.ToString("yyyyMMdd") + (new DateTimeOffset(2008, 5, 1, 6, 30, 0, new TimeSpan(5, 0, 0))).ToString("THH:mm:ss.sz");
+			// The date, time and offset all come from the same moment when the return is built.
+			DateTimeOffset postmark = DateTimeOffset.Now;
+			data.strElectronicPostmark = postmark.ToString("yyyyMMdd") + postmark.ToString("THH:mm:ss.sz");
 
 			// The period end is always the end of the fourth quarter of strTaxYear, whatever
 			// quarter was passed to createXML. Convert.ToInt16 throws if the year is not numeric.
