@@ -106,7 +106,7 @@ namespace TorsaVan
             data.strContentLocation = data.strContentLocation.Replace(" ", "");
             // Both ids come from the clock. The trailing "1" and "2" keep the 941 id and the
             // Schedule B id distinct even though both are built in the same tick.
-            data.ReturnHeader94xstrDocumentId = DateTime.Now.ToString("yyMMddHHmmss");
+            data.ReturnHeader94xstrDocumentId = DateTime.Now.ToString("yyyyMMddHHmmssffffff") + "0";
             data.IRS941strDocumentId = DateTime.Now.ToString("yyyyMMddHHmmssffffff") + "1";
             data.IRSScheduleBstrDocumentId = DateTime.Now.ToString("yyyyMMddHHmmssffffff") + "2";
             // The date part comes from today, but the time and offset come from the fixed
