@@ -83,7 +83,7 @@ namespace TorsaVan
             string strMonth2StartDate = "";
             string strMonth2EndDate = "";
 
-            dateutil.getQuarterDates(strTaxYear, Convert.ToInt16(strReturnQuarter), ref strQuarterStartDate, ref strQuarterEndDate, ref strMonth1StartDate,
+            dateutil.getQuarterDates(strTaxYear, Convert.ToInt16(Array.IndexOf(new string[] { "First", "Second", "Third", "Fourth" }, strReturnQuarter) + 1), ref strQuarterStartDate, ref strQuarterEndDate, ref strMonth1StartDate,
                 ref strMonth1EndDate, ref strMonth2StartDate, ref strMonth2EndDate, true);
             
             BusinessInfo busInfo = new BusinessInfo();
