@@ -17,8 +17,8 @@ namespace TorsaVan
         /// </summary>
         private int documentCount;
         /// <summary>
-        /// Schedule A rows from the most recent semiweekly company. createXML hands them to its
-        /// caller.
+        /// Schedule A rows from every semiweekly company of the current createXML call. createXML
+        /// hands them to its caller.
         /// </summary>
         private List<_943ScheduleA> m_scheduleAdataList = new List<_943ScheduleA>();
 
@@ -34,6 +34,7 @@ namespace TorsaVan
             Form943Data data;
             strTaxYear = strYear;
             documentCount = 0;
+            m_scheduleAdataList = new List<_943ScheduleA>();
             data = new Form943Data();
             datalist = new List<Form943Data>();
             // Each company in the list produces one return, in list order. The counter is raised
@@ -47,9 +48,8 @@ namespace TorsaVan
                 documentCount = 0;
             });
 
-            // The caller's list is replaced, not appended to. It receives whatever Schedule A rows
-            // the last semiweekly company left behind, or an empty list if no company was
-            // semiweekly in this builder's lifetime.
+            // The caller's list is replaced, not appended to. It receives the Schedule A rows of
+            // every semiweekly company in this call, or an empty list if none was semiweekly.
             scheduleAdataList = m_scheduleAdataList;
             return datalist;
         }
@@ -543,14 +543,14 @@ namespace TorsaVan
 
             str_return = "";
             // Schedule A rows and the monthly amounts are read only when the semiweekly indicator
-            // was set to its marked value above. The rows replace the list held by this builder,
-            // so with several companies the caller receives the rows of the last semiweekly
-            // company read, not a merge of all of them.
+            // was set to its marked value above. The rows are added to the list held by this
+            // builder, so with several companies the caller receives the rows of all of them.
             if (_945File.SemiweeklyScheduleDepositorInd == StringTable.LabelStrings.eHJNYN113(21584))
             {
-                // This list is replaced for each semiweekly company, so rows are never merged
-                // across companies.
-                m_scheduleAdataList = _943.get943ScheduleA(strFilePath, StringTable.LabelStrings.eHJNYN113(21590), 3);
+                // Each semiweekly company keeps its own rows on its return; they are also
+                // appended to the builder's list, so that list merges all companies.
+                _945File.scheduleA = _943.get943ScheduleA(strFilePath, StringTable.LabelStrings.eHJNYN113(21590), 3);
+                m_scheduleAdataList.AddRange(_945File.scheduleA);
 
                 str_return = _943.get943Field(strFilePath, StringTable.LabelStrings.eHJNYN113(21600), 3, "", "");
                 // Only January falls back to a literal "0.00". The other months use table
