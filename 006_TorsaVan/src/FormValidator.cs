@@ -50,13 +50,13 @@ namespace TorsaVan
 
         public string GetBusinessName(string input)
         {
-            // Replacing a double space with nothing joins the words on either side, so "A  B"
-            // becomes "AB", while a single space is kept.
+            // Replacing a double space with a single space keeps the words on either side apart,
+            // so "A  B" becomes "A B", while a single space is kept.
             string t = new string(' ', 2);
             char[] bannedCharacteres = { '*', ';', ':' };
             string result = RemoveBannedChars(input, bannedCharacteres);
             result = result.Trim();
-            result = result.Replace(t, "");
+            result = result.Replace(t, " ");
             return result;
         }
         public string GetAddressOrCity(string input)
@@ -65,7 +65,7 @@ namespace TorsaVan
             char[] bannedCharacteres = { '*', ';', ':', '#', '%', '#' };
             string result = RemoveBannedChars(input, bannedCharacteres);
             result = result.Trim();
-            result = result.Replace(t, ""); 
+            result = result.Replace(t, " "); 
             return result;
         }
         /// <summary>
@@ -160,9 +160,9 @@ namespace TorsaVan
             if (!string.IsNullOrEmpty(input))
             {
                var arrname = ParseVendorName(input);
-               // A name made only of separators yields no tokens, so indexing the first one
-               // throws.
-               seqName = arrname[0];                 
+               // A name made only of separators yields no tokens, so an empty name is
+               // returned.
+               seqName = arrname.Length > 0 ? arrname[0] : "";                 
             }
             else
             {
@@ -243,7 +243,10 @@ namespace TorsaVan
                 else
                 {
                     //0000
-                    if (year.Count() != 4)
+                    int twoDigitYear;
+                    if (year.Count() == 2 && int.TryParse(year, out twoDigitYear))
+                        year = CultureInfo.InvariantCulture.Calendar.ToFourDigitYear(twoDigitYear).ToString();
+                    else if (year.Count() != 4)
                         year = "0" + year;
                     //MM
                     string month = dateArr[0];
