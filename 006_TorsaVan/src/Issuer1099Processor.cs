@@ -34,9 +34,8 @@ namespace TorsaVan
             // null value counts as non-empty here.
             if (businessInfo.SoleProprietorSSN != "")
             {
-                // The TIN comes from CustomerOwner, not from SoleProprietorSSN, so the value
-                // tested above is never written to the return.
-                returnData.IssuerTIN = businessInfo.CustomerOwner;
+                // The TIN comes from SoleProprietorSSN, the value tested above.
+                returnData.IssuerTIN = businessInfo.SoleProprietorSSN;
                 returnData.IssuerTINSubmittedTypeCd = StringTable.LabelStrings.eHJNYN113(10054);
                 returnData.IssuerPersonFirstNameTxt = validator.GetFirstName(businessInfo.OwnerName);
                 // Middle name and suffix are assigned only when present, so on an empty result
