@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
+using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using System.Windows.Forms;
 using WELSANOR;
@@ -549,15 +550,15 @@ namespace TorsaVan
                 transmitterErr.Add(err);
 
             }
-            // Replace removes these letter runs anywhere in the text, not only whole words. For
-            // example, "Main" becomes "Ma". This line also assumes address2 is not null.
+            // These words are removed only where they stand as whole words, so "Main" stays as
+            // it is. This line also assumes address2 is not null.
             if (address.address2 != "")
             {
                 _1099transmitter.AddressLine2Txt = address.address2;
 
-                _1099transmitter.AddressLine2Txt = _1099transmitter.AddressLine2Txt.Replace("for", "");
-                _1099transmitter.AddressLine2Txt = _1099transmitter.AddressLine2Txt.Replace("and", "");
-                _1099transmitter.AddressLine2Txt = _1099transmitter.AddressLine2Txt.Replace("in", "");
+                _1099transmitter.AddressLine2Txt = Regex.Replace(_1099transmitter.AddressLine2Txt, @"\bfor\b", "");
+                _1099transmitter.AddressLine2Txt = Regex.Replace(_1099transmitter.AddressLine2Txt, @"\band\b", "");
+                _1099transmitter.AddressLine2Txt = Regex.Replace(_1099transmitter.AddressLine2Txt, @"\bin\b", "");
                 _1099transmitter.AddressLine2Txt = _1099transmitter.AddressLine2Txt.TrimStart(' ');
                 _1099transmitter.AddressLine2Txt = _1099transmitter.AddressLine2Txt.TrimEnd();
             }
@@ -667,19 +668,18 @@ namespace TorsaVan
             #endregion
 
             #region Issuer Address
-            // Uses the same substring removal as FillTransmitter. For example, "Main" becomes
-            // "Ma".
+            // Uses the same whole-word removal as FillTransmitter, so "Main" stays as it is.
             issuer.IssuerAddressLine1Txt = txtBusiness2.Text.ToString();
-            issuer.IssuerAddressLine1Txt = issuer.IssuerAddressLine1Txt.Replace("for", "");
-            issuer.IssuerAddressLine1Txt = issuer.IssuerAddressLine1Txt.Replace("and", "");
-            issuer.IssuerAddressLine1Txt = issuer.IssuerAddressLine1Txt.Replace("in", "");
+            issuer.IssuerAddressLine1Txt = Regex.Replace(issuer.IssuerAddressLine1Txt, @"\bfor\b", "");
+            issuer.IssuerAddressLine1Txt = Regex.Replace(issuer.IssuerAddressLine1Txt, @"\band\b", "");
+            issuer.IssuerAddressLine1Txt = Regex.Replace(issuer.IssuerAddressLine1Txt, @"\bin\b", "");
             issuer.IssuerAddressLine1Txt = issuer.IssuerAddressLine1Txt.TrimStart(' ');
             issuer.IssuerAddressLine1Txt = issuer.IssuerAddressLine1Txt.TrimEnd();
 
             issuer.IssuerAddressLine2Txt = txtBusiness3.Text.ToString();
-            issuer.IssuerAddressLine2Txt = issuer.IssuerAddressLine2Txt.Replace("for", "");
-            issuer.IssuerAddressLine2Txt = issuer.IssuerAddressLine2Txt.Replace("and", "");
-            issuer.IssuerAddressLine2Txt = issuer.IssuerAddressLine2Txt.Replace("in", "");
+            issuer.IssuerAddressLine2Txt = Regex.Replace(issuer.IssuerAddressLine2Txt, @"\bfor\b", "");
+            issuer.IssuerAddressLine2Txt = Regex.Replace(issuer.IssuerAddressLine2Txt, @"\band\b", "");
+            issuer.IssuerAddressLine2Txt = Regex.Replace(issuer.IssuerAddressLine2Txt, @"\bin\b", "");
             issuer.IssuerAddressLine2Txt = issuer.IssuerAddressLine2Txt.TrimStart(' ');
             issuer.IssuerAddressLine2Txt = issuer.IssuerAddressLine2Txt.TrimEnd();
 
@@ -958,12 +958,12 @@ namespace TorsaVan
 
                 if (selectedFile.payroll)
                 {
-                    // Matches on vendorID, type1099 and payroll only, not companyId, and takes the
+                    // Matches on vendorID, type1099, payroll and companyId, and takes the
                     // first hit. Find returns null when nothing matches.
                     correctedFile = m_correctedGrid.Find(
                         delegate(CorrectedEntryGrid i)
                         {
-                            return i.vendorID == selectedFile.vendorID && i.type1099 == selectedFile.type1099 && i.payroll == true;
+                            return i.vendorID == selectedFile.vendorID && i.type1099 == selectedFile.type1099 && i.payroll == true && i.companyId == selectedFile.companyId;
                         });
                 }
                 else
@@ -971,7 +971,7 @@ namespace TorsaVan
                     correctedFile = m_correctedGrid.Find(
                         delegate(CorrectedEntryGrid i)
                         {
-                            return i.vendorID == selectedFile.vendorID && i.type1099 == selectedFile.type1099 && i.payroll == false;
+                            return i.vendorID == selectedFile.vendorID && i.type1099 == selectedFile.type1099 && i.payroll == false && i.companyId == selectedFile.companyId;
                         });
                 }
 
