@@ -357,7 +357,7 @@ namespace TorsaVan
                 xmlWriter.WriteStartElement("IRS1099R");
                 //Write namespaces
                 xmlWriter.WriteAttributeString("xmlns", "http://www.w3.org/2000/09/xmldsig#");
-                xmlWriter.WriteAttributeString("xmlns:xsi", "http://www.w3.org/2000/09/xmldsig#");
+                xmlWriter.WriteAttributeString("xmlns:xsi", "http://www.w3.org/2001/XMLSchema-instance");
                 xmlWriter.WriteAttributeString("xsi:schemaLocation", "IRS/SchemaLocation/IRS1099R.xsd");
                 
                 //Transmission Manifest
@@ -379,7 +379,7 @@ namespace TorsaVan
                 // until every submission has been composed. The file is reloaded and the value
                 // patched here, and the "ram" prefix must map to the same namespace URI used as
                 // the default xmlns when writing, or the node is not found and the count stays 0.
-                var node = doc.SelectSingleNode("//ram:Transmission/ram:TransmittedReceiptCnt", ns);
+                var node = doc.SelectSingleNode("//ram:IRSTransmissionManifest/ram:TransmittedReceiptCnt", ns);
                 if (node != null) node.InnerText = m_totalRcpntCnt.ToString();
                 doc.Save(rtnData);
 
@@ -415,7 +415,7 @@ namespace TorsaVan
                     xmlWriter.WriteStartElement("IRS1099R");
                     //Write namespaces
                     xmlWriter.WriteAttributeString("xmlns", "http://www.w3.org/2000/09/xmldsig#");
-                    xmlWriter.WriteAttributeString("xmlns:xsi", "http://www.w3.org/2000/09/xmldsig#");
+                    xmlWriter.WriteAttributeString("xmlns:xsi", "http://www.w3.org/2001/XMLSchema-instance");
                     xmlWriter.WriteAttributeString("xsi:schemaLocation", "IRS/SchemaLocation/IRS1099R.xsd");
 
                     //Transmission Manifest
@@ -428,7 +428,7 @@ namespace TorsaVan
                     doc.Load(rtnData);
                     ns = new XmlNamespaceManager(doc.NameTable);
                     ns.AddNamespace("ram", "http://www.w3.org/2000/09/xmldsig#");
-                    node = doc.SelectSingleNode("//ram:Transmission/ram:TransmittedReceiptCnt", ns);
+                    node = doc.SelectSingleNode("//ram:IRSTransmissionManifest/ram:TransmittedReceiptCnt", ns);
                     if (node != null) node.InnerText = m_totalRcpntCnt.ToString();
                     doc.Save(rtnData);
 
