@@ -157,7 +157,6 @@ namespace TorsaVan
                 xmlWriter.WriteEndElement(); // BusinessName
             }
             xmlWriter.WriteStartElement("USAddress");
-            xmlWriter.WriteStartElement("AddressLine1Txt");
             xmlWriter.WriteElementString("AddressLine1Txt", issuerData.IssuerAddressLine1Txt);
             // An empty or null second address line is left out rather than written as an empty
             // element.
@@ -168,7 +167,6 @@ namespace TorsaVan
             xmlWriter.WriteElementString("CityNm", issuerData.IssuerCityNm);
             xmlWriter.WriteElementString("StateAbbreviationCd", issuerData.IssuerStateAbbreviationCd);
             xmlWriter.WriteElementString("ZIPCd", issuerData.IssuerZIPCd);
-            xmlWriter.WriteEndElement(); // AddressLine1Txt
             xmlWriter.WriteEndElement(); // USAddress
             xmlWriter.WriteElementString("ContactNm", issuerData.IssuerPhoneNum);
             xmlWriter.WriteEndElement(); // IssuerDetail
@@ -410,7 +408,8 @@ namespace TorsaVan
             // including "Business", goes to the else branch.
             if (current1099Gen.DetailRecepientTINSubmittedTypeCD == "Person")
             {
-                xmlWriter.WriteElementString("TIN", current1099Gen.DetailRecepientTINSubmittedTypeCD);
+                xmlWriter.WriteElementString("TIN", current1099Gen.DetailRecepientTIN);
+                xmlWriter.WriteElementString("TINSubmittedTypeCd", current1099Gen.DetailRecepientTINSubmittedTypeCD);
                 xmlWriter.WriteStartElement("PersonName");
                 xmlWriter.WriteElementString("PersonFirstName", current1099Gen.DetailRecepientPersonFirstNm);
                 if (!string.IsNullOrEmpty(current1099Gen.DetailRecepientPersonMiddleNm))
