@@ -236,10 +236,11 @@ namespace TorsaVan
             xmlWriter.WriteElementString("OriginalLineageCd", "O");
             xmlWriter.WriteElementString("ErrorCorrectionInd", "false");
             xmlWriter.WriteStartElement("Recipient");
-            // For TIN type "I" this branch writes no TIN element, only TINSubmitted and the person
+            // For TIN type "I" this branch writes TIN, TINSubmitted and the person
             // name.
             if (current1099Gen.DetailRecepientTINSubmittedTypeCD == "I")
             {
+                xmlWriter.WriteElementString("TIN", current1099Gen.DetailRecepientTIN);
                 xmlWriter.WriteElementString("TINSubmitted", current1099Gen.DetailRecepientTINSubmittedTypeCD);
                 xmlWriter.WriteStartElement("RecipientPersonNm");
                 xmlWriter.WriteElementString("PersonFirstNm", current1099Gen.DetailRecepientPersonFirstNm);
