@@ -18,7 +18,7 @@ namespace TorsaVan
             xmlWriter.WriteStartElement("IRS1098THistoryTotals");
             ComposeFrmDetailsGeneric(ref xmlWriter, generic_Data, recordID);
 
-            xmlWriter.WriteElementString("TaxYr", "2025");
+            xmlWriter.WriteElementString("TaxYr", strTaxYear);
 
             if (_1098tData.e1098T_DetailPaymentsReceivedQlfyExpnssAmt != "0000000000")
                 xmlWriter.WriteElementString("PymtsRcvdForQlfyExpns", _1098tData.e1098T_DetailPaymentsReceivedQlfyExpnssAmt);
