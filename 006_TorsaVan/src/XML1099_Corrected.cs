@@ -707,10 +707,10 @@ namespace TorsaVan
             ComposePrevSubmittedRecipient(ref xmlWriter, genericData);
 
             xmlWriter.WriteStartElement("RecipientGrp");
-            // For INDIVIDUAL this branch writes the type code and person name and no RecipientTIN
-            // element. The TIN is written in the branch below.
+            // For INDIVIDUAL this branch writes the RecipientTIN, type code and person name.
             if (genericData.DetailRecepientTINSubmittedTypeCD == "INDIVIDUAL")
             {
+                xmlWriter.WriteElementString("RecipientTIN", genericData.DetailRecepientTIN);
                 xmlWriter.WriteElementString("RecipientTINSubmittedTypeCd", genericData.DetailRecepientTINSubmittedTypeCD);
                 xmlWriter.WriteStartElement("PersonNm");
                 xmlWriter.WriteElementString("PersonFirstNm", genericData.DetailRecepientPersonFirstNm);
