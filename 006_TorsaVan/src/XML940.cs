@@ -166,8 +166,6 @@ namespace TorsaVan
                     xtw.WriteStartElement("BankInfo");
                     if (data940.routing_number.Length > 0 && data940.account_number.Length > 0)
                     {
-                        xtw.WriteElementString("ABARoutingTransitNum", "090909097");
-                        xtw.WriteElementString("BankAccountNum", "1001110011");
                         xtw.WriteElementString("ABARoutingTransitNum", data940.routing_number);
                         xtw.WriteElementString("BankAccountNum", data940.account_number);
                     }
@@ -291,7 +289,7 @@ namespace TorsaVan
                 xtw.WriteElementString("IndividualProviderPIN", "88888888");
                 xtw.WriteEndElement();
             }
-            xtw.WriteElementString("TaxPeriodEndDt", "20201231");
+            xtw.WriteElementString("TaxPeriodEndDt", strTaxYear + "1231");
             xtw.WriteEndElement(); //Header [end]
             //ReturnData
             xtw.WriteStartElement("ReturnData");
@@ -360,14 +358,13 @@ namespace TorsaVan
             xtw.WriteElementString("FUTATaxAfterAdjustmentsAmt", data940.strFUTATaxAfterAdjustments);
             xtw.WriteElementString("TotalTaxDepositedAmt", data940.strTotalTaxDepositedAmt);
             // An overpayment of exactly zero writes the balance due; a nonzero overpayment writes
-            // OverpaidAmt only when the balance due is also nonzero, so a nonzero overpayment with
-            // zero balance due writes neither element.
+            // OverpaidAmt.
             if (Convert.ToDecimal(data940.strOverpaymentAmt) == 0) {
                 xtw.WriteElementString("BalanceDueAmt", data940.strBalanceDue); 
             }
             else
             {
-                if (Convert.ToDecimal(data940.strOverpaymentAmt) != 0 && Convert.ToDecimal(data940.strBalanceDue) != 0 )
+                if (Convert.ToDecimal(data940.strOverpaymentAmt) != 0)
                 {
                     xtw.WriteStartElement("OverpaidAmt");
                         xtw.WriteElementString("OverpaymentAmt", data940.strOverpaymentAmt);
