@@ -294,6 +294,7 @@ namespace TorsaVan
                 xw.WriteEndElement();
                 xw.WriteEndElement();
             }
+            refundDisbursementCd = 0;
             // The bank section appears only for a positive balance with CheckBox15_2 set to "1".
             if(Convert.ToDecimal(data941._2020Box15)>0 && data941._2020CheckBox15_2 == "1")
             {
@@ -315,7 +316,7 @@ namespace TorsaVan
                 {
                     xw.WriteElementString("RefundOverpaymentAppliedInd", "X");
                     // This flag is read again after line 15 to decide whether BankAccountDetail is
-                    // written. It is kept on the instance and is not cleared in this method.
+                    // written. It is kept on the instance and is cleared before the bank section.
                     refundDisbursementCd = 2;
                     xw.WriteElementString("BankDepositaryAccountCd", 
                         "2");
@@ -345,7 +346,7 @@ namespace TorsaVan
             {
                 xw.WriteElementString("ClientTimeZone", "Atlantic");
             }
-            else if (tz == "Central European Time")
+            else if (tz == "Central Standard Time")
             {
                 xw.WriteElementString("ClientTimeZone", "Central");
             }
@@ -590,7 +591,7 @@ namespace TorsaVan
                         if (first)
                         {
                             xw.WriteStartElement("MonthlySchedBTaxLiabilityGrp");
-                            xw.WriteElementString("MonthBeginningDate", "2020-01-01");
+                            xw.WriteElementString("MonthBeginningDate", ScheduleBMonthStart(0));
                             first = false;
                         }
                         schedule = cont + 1;
@@ -620,7 +621,7 @@ namespace TorsaVan
                         if (first)
                         {
                             xw.WriteStartElement("MonthlySchedBTaxLiabilityGrp");
-                            xw.WriteElementString("MonthBeginningDate", "2020-02-01");
+                            xw.WriteElementString("MonthBeginningDate", ScheduleBMonthStart(1));
                             first = false;
                         }
                         schedule = cont + 1;
@@ -646,7 +647,7 @@ namespace TorsaVan
                         if(first)
                         {
                             xw.WriteStartElement("MonthlySchedBTaxLiabilityGrp");
-                            xw.WriteElementString("MonthBeginningDate", "2020-03-01");
+                            xw.WriteElementString("MonthBeginningDate", ScheduleBMonthStart(2));
                             first = false;
                         }
                         schedule = cont + 1;
@@ -671,6 +672,11 @@ namespace TorsaVan
             xw.WriteEndElement();
             xw.Close();
             return true;
+        }
+
+        private string ScheduleBMonthStart(int monthOffset)
+        {
+            return rYear + "-" + ((curQTR - 1) * 3 + 1 + monthOffset).ToString("00") + "-01";
         }
 
         /// <summary>
