@@ -285,8 +285,8 @@ namespace TorsaVan
             xmlWriter.WriteElementString("SignatureOptionCd", "2");
 
             //2024v2.0 Check for OverPaid and BalanceDue
-            decimal TotalTaxLiab = Convert.ToDecimal(data943.BalanceDueAmt);
-            decimal overPaidAmt = Convert.ToDecimal(data943.OverpaidAmt);
+            decimal TotalTaxLiab = string.IsNullOrEmpty(data943.BalanceDueAmt) ? 0 : Convert.ToDecimal(data943.BalanceDueAmt);
+            decimal overPaidAmt = string.IsNullOrEmpty(data943.OverpaidAmt) ? 0 : Convert.ToDecimal(data943.OverpaidAmt);
 
             // ApplyPayment is written in three cases: nothing is owed or overpaid, a balance is
             // due, or an overpayment is applied to the next return. For example, balance 0 with
