@@ -444,9 +444,9 @@ namespace TorsaVan
                             xmlTxtWriter.WriteElementString("Taxyear", ca.strTaxyear);
                             xmlTxtWriter.WriteElementString("SoftwareId", ca.strSoftwareId);
                             xmlTxtWriter.WriteElementString("ReturnType", ca.strReturnType);
-                            // Business and EmployerName are written as empty elements. The groups
-                            // that follow are written as their siblings, not inside them.
-                            xmlTxtWriter.WriteElementString("Business", "");
+                            // Business and EmployerName are written as elements that hold the
+                            // groups that follow them.
+                            xmlTxtWriter.WriteStartElement("Business");
                                 xmlTxtWriter.WriteStartElement("Action");
                                 xmlTxtWriter.WriteElementString("ActionType", ca.strAction);
                                 xmlTxtWriter.WriteElementString("Reason", ca.strReason);
@@ -456,7 +456,8 @@ namespace TorsaVan
                                 xmlTxtWriter.WriteElementString("StateEin", ca.strStateEIN);
                                 xmlTxtWriter.WriteElementString("StateEinExtension", ca.strStateEINExtension);
                                 xmlTxtWriter.WriteEndElement();
-                            xmlTxtWriter.WriteElementString("EmployerName", "");
+                            xmlTxtWriter.WriteEndElement();  //End of Business
+                            xmlTxtWriter.WriteStartElement("EmployerName");
                                 xmlTxtWriter.WriteStartElement("USAddress");
                                 xmlTxtWriter.WriteElementString("BusinessName", ca.strBusinessName1);
                                 xmlTxtWriter.WriteElementString("AddressLine", ca.strAddressLine1);
@@ -466,6 +467,7 @@ namespace TorsaVan
                                 xmlTxtWriter.WriteElementString("StateOrProvince", "CA");
                                 xmlTxtWriter.WriteElementString("ZipCode", ca.strZipCode);
                                 xmlTxtWriter.WriteEndElement();
+                            xmlTxtWriter.WriteEndElement();  //End of EmployerName
                             xmlTxtWriter.WriteStartElement("ContactInformation");
                                 xmlTxtWriter.WriteStartElement("ContactNameGrp");
                                 xmlTxtWriter.WriteElementString("PersonFirstName", ca.strContactFirstName);
@@ -578,7 +580,7 @@ namespace TorsaVan
                             blright = true;
                         }
 
-                        if (xmlReader.Name == "ContactFirstnameGrp" && blright)
+                        if (xmlReader.Name == "ContactNameGrp")
                         {
                             strCheck = "PersonalName";
                             blGetElement = true;
