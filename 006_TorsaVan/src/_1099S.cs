@@ -192,9 +192,16 @@ namespace TorsaVan
                 data.e1099S_DetailTotalGrossProceedsAmt = validator.Get1099AmountValue(current1099.Field2, companyID, ref errorlist);
                 if (current1099.Field3 != "")
                 {
-                    // Field4 and Field5 are appended with no separator, and only when Field3 is
-                    // present.
-                    data.e1099S_DetailAddressOrLegalDesc = current1099.Field3 + current1099.Field4 + current1099.Field5;
+                    data.e1099S_DetailAddressOrLegalDesc = current1099.Field3;
+                }
+                // Field4 and Field5 are each prefixed with a space when text comes before them.
+                if (current1099.Field4 != "")
+                {
+                    data.e1099S_DetailAddressOrLegalDesc = (data.e1099S_DetailAddressOrLegalDesc + " " + current1099.Field4).TrimStart();
+                }
+                if (current1099.Field5 != "")
+                {
+                    data.e1099S_DetailAddressOrLegalDesc = (data.e1099S_DetailAddressOrLegalDesc + " " + current1099.Field5).TrimStart();
                 }
                 if (current1099.Field6 == "Yes")
                 {
