@@ -524,6 +524,15 @@ namespace TorsaVan
         /// </summary>
         private void btnPrevious_Click_1(object sender, EventArgs e)
         {
+            foreach (Control c in this.Controls)
+            {
+                c.CausesValidation = true;
+            }
+            if (!this.ValidateChildren())
+            {
+                return;
+            }
+
             PIN _pin = new PIN();
             _pin.EIN = txtEIN.Text;
             _pin.BusinessName1 = txtBusiness1.Text;
@@ -634,11 +643,11 @@ namespace TorsaVan
         /// <summary>
         /// The mouse moves over Cancel before the click. Turning off CausesValidation on every
         /// control at that point stops the focused box from validating and locking focus when
-        /// Cancel is pressed. Validation then stays off for the rest of the form's life.
+        /// Cancel is pressed. Validation stays off until the submit button turns it back on.
         /// </summary>
         private void btnCancel_MouseMove(object sender, MouseEventArgs e)
         {
-            foreach (Control c in Form.ActiveForm.Controls)
+            foreach (Control c in this.Controls)
             {
                 c.CausesValidation = false;
             }
