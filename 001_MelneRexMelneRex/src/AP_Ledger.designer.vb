@@ -216,6 +216,9 @@ Return Me._IdVendor
 End Get
 Set
 If (Me._IdVendor.Equals(value) = false) Then
+	If Me._Main_Vendors.HasLoadedOrAssignedValue Then
+		Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException
+	End If
 	Me.SendPropertyChanging()
 	Me._IdVendor = value
 	Me.SendPropertyChanged("IdVendor")
