@@ -133,7 +133,7 @@ Public Class AP_LedgerDetails
 	End Property
 	
 	''' <summary>
-	''' Setting this key alone leaves any assigned AP_Ledger reference as it is.
+	''' Setting this key while an AP_Ledger reference is loaded or assigned is refused.
 	''' </summary>
 	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_IdAPLedger", DbType:="BigInt")>  _
 	Public Property IdAPLedger() As System.Nullable(Of Long)
@@ -143,6 +143,9 @@ Public Class AP_LedgerDetails
 		Set
 			If Me._IdAPLedger.Equals(value)  _
 						= false Then
+				If Me._AP_Ledger.HasLoadedOrAssignedValue Then
+					Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+				End If
 				Me.SendPropertyChanging
 				Me._IdAPLedger = value
 				Me.SendPropertyChanged("IdAPLedger")
