@@ -153,9 +153,12 @@ Public Class AP_PaymentDetails
 			Return Me._IdAPPayments
 		End Get
 		Set
-			' Setting this key directly leaves any assigned AP_Payments reference unchanged.
+			' Setting this key directly is refused while an AP_Payments reference is assigned.
 			If Me._IdAPPayments.Equals(value)  _
 						= false Then
+				If Me._AP_Payments.HasLoadedOrAssignedValue Then
+					Throw New ForeignKeyReferenceAlreadyHasValueException()
+				End If
 				Me.SendPropertyChanging
 				Me._IdAPPayments = value
 				Me.SendPropertyChanged("IdAPPayments")
