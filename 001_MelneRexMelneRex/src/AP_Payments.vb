@@ -215,6 +215,9 @@ Public Class AP_Payments
 			Return Me._IdLedger
 		End Get
 		Set
+			If ((Me._IdLedger.Equals(value) = false) AndAlso Me._GL_Ledger.HasLoadedOrAssignedValue) Then
+				Throw New ForeignKeyReferenceAlreadyHasValueException()
+			End If
 			OnIdLedger_ValueChanging(value)
 			Me.SendPropertyChanging
 			Me._IdLedger = value
