@@ -449,6 +449,11 @@ Public Class AP_Setup
                 Me.SendPropertyChanging()
                 Me._GL_ChartOfAccounts.Entity = Nothing
                 Me._GL_ChartOfAccounts.Entity = value
+                If (Not (value Is Nothing)) Then
+                    Me._IdCoa = value.Id
+                Else
+                    Me._IdCoa = CType(Nothing, System.Nullable(Of Long))
+                End If
                 Me.SendPropertyChanged("GL_ChartOfAccounts")
             End If
         End Set
