@@ -172,6 +172,9 @@ Partial Public Class AR_Shippers
         End Get
         Set
             If (Me._IdAddress.Equals(value) = false) Then
+                If Me._Main_AddressInfo.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.OnIdAddressChanging(value)
                 Me.SendPropertyChanging
                 Me._IdAddress = value
