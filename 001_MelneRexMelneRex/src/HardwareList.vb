@@ -167,7 +167,23 @@ Public Class HardwareList
             Return Me._CustomerUserList.Entity
         End Get
         Set(ByVal value As CustomerUserList)
-            Me._CustomerUserList.Entity = value
+            Dim previousValue As CustomerUserList = Me._CustomerUserList.Entity
+            If ((Object.Equals(previousValue, value) = False) _
+                        OrElse (Me._CustomerUserList.HasLoadedOrAssignedValue = False)) Then
+                Me.SendPropertyChanging()
+                If ((previousValue Is Nothing) = False) Then
+                    Me._CustomerUserList.Entity = Nothing
+                    previousValue.HardwareList.Remove(Me)
+                End If
+                Me._CustomerUserList.Entity = value
+                If ((value Is Nothing) = False) Then
+                    value.HardwareList.Add(Me)
+                    Me._UsedID = value.Id
+                Else
+                    Me._UsedID = New System.Nullable(Of Long)()
+                End If
+                Me.SendPropertyChanged("CustomerUserList")
+            End If
         End Set
     End Property
 
