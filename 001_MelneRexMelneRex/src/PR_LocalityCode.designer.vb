@@ -344,11 +344,11 @@ Partial Public Class PR_LocalityCode
 
     Private Sub attach_OtherLocalID1(entity As PR_PayInformation)
         Me.SendPropertyChanging()
-        entity.PR_LocalityCode = Me
+        entity.OtherLocalID = Me
     End Sub
 
     Private Sub detach_OtherLocalID1(entity As PR_PayInformation)
         Me.SendPropertyChanging()
-        entity.PR_LocalityCode = Nothing
+        entity.OtherLocalID = Nothing
     End Sub
 End Class
