@@ -290,9 +290,12 @@ Public Class PR_PayType
 			Return Me._IdDescription
 		End Get
 		Set
-			' The description key can be set here without touching the loaded PR_Descriptions
-			' reference; only the key field and its notification change.
+			' The description key can only be set here while the PR_Descriptions reference has
+			' not been loaded or assigned; only the key field and its notification change.
 			If (Not (Me._IdDescription.Equals(value)) = True) Then
+				If Me._PR_Descriptions.HasLoadedOrAssignedValue Then
+					Throw New Global.System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+				End If
 				Me.SendPropertyChanging()
 				Me._IdDescription = value
 				Me.SendPropertyChanged("IdDescription")
