@@ -132,6 +132,9 @@ Partial Public Class AR_SalesItems
         Set
             If ((Me._GLAccount.Equals(value) = false)  _
                         OrElse (Me._GLAccount.HasValue = false AndAlso value.HasValue = true)) Then
+                If Me._GL_ChartOfAccounts.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.OnGLAccountChanging(value)
                 Me.SendPropertyChanging
                 Me._GLAccount = value
@@ -510,6 +513,9 @@ Partial Public Class AR_SalesPeople
         Set
             If ((Me._AddressID.Equals(value) = false)  _
                         OrElse (Me._AddressID.HasValue = false AndAlso value.HasValue = true)) Then
+                If Me._Main_AddressInfo.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.OnAddressIDChanging(value)
                 Me.SendPropertyChanging
                 Me._AddressID = value
