@@ -185,6 +185,7 @@ Module Module_AR
             End If
         Catch ex As Exception
             Dim strError = ex.Message
+            AMEMessageBoxShow(0, AME_Message_Type._Error, strError)
             Return
         End Try
     End Sub
@@ -367,7 +368,7 @@ Module Module_AR
             'check that at least one dot follows @ sign, and the last dot
             If (emailAddress.IndexOf(".", emailAddress.IndexOf("@")) > emailAddress.IndexOf("@")) AndAlso
                 (emailAddress.Split(CChar(".")).Length > 0) AndAlso
-                (emailAddress.Split(CChar("."))(1) <> "") Then
+                (Not emailAddress.EndsWith(".")) Then
                 errorMessage = ""
                 Return True
             End If
@@ -483,7 +484,7 @@ Module Module_AR
     End Function
     ''' <summary>
     ''' Returns the new address Id. It returns Nothing both when validation fails and when the
-    ''' insert throws, so callers cannot tell these apart. Text is stored upper-cased, except Zip
+    ''' insert throws; either way a message tells the user why. Text is stored upper-cased, except Zip
     ''' and Email. CreateDate is a short date string in the current culture.
     ''' </summary>
     Friend Function SaveNewAddress(ByRef txtAddress1 As TextBox, ByRef txtAddress2 As TextBox, ByRef txtCity As TextBox, ByRef cmbState As ComboBox,
@@ -527,6 +528,7 @@ Module Module_AR
                 Return Nothing
             End If
         Catch ex As Exception
+            AMEMessageBoxShow(0, AME_Message_Type._Error, ex.Message)
             Return Nothing
         End Try
     End Function
@@ -539,7 +541,7 @@ Module Module_AR
             Dim recordsCount = 0
             Using db As New MyDatabaseContext(g_strConnectionString)
                 ' FirstOrDefault yields 0 when no row matches, so an existing ID is recognised
-                ' only through an Id above 0. A database error also returns False.
+                ' only through an Id above 0. A database error is shown and returns True.
                 Dim existingId = (From j In db.AR_SalesPeople
                           Where Equals(j.SalesPersonID, strCode)
                           Select j.Id).FirstOrDefault()
@@ -552,7 +554,8 @@ Module Module_AR
                 End If
             End Using
         Catch ex As Exception
-
+            AMEMessageBoxShow(0, AME_Message_Type._Error, ex.Message)
+            Return True
         End Try
         Return False
     End Function
@@ -654,10 +657,9 @@ Module Module_AR
 
         Dim list =
             (From c In db.AR_Shippers
-             Order By c.Name
              Select New With {
                c.Id, .Description = c.Name}
-           ).Distinct
+           ).Distinct.OrderBy(Function(x) x.Description)
         If list IsNot Nothing Then
             cmbBox.ValueMember = "Id"
             cmbBox.DisplayMember = "Description"
