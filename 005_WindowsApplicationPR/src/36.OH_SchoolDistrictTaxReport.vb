@@ -72,7 +72,7 @@ Partial Friend Class OH_SchoolDistrictTaxReport
     Private Sub C1DateEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = 13 Then
             If IsDate(C1DateEdit2.Text) Then
-                If Not (IsDate(c1DateEdit1.Text) > IsDate(C1DateEdit2.Text)) Then
+                If IsDate(c1DateEdit1.Text) AndAlso Not (CDate(c1DateEdit1.Text) > CDate(C1DateEdit2.Text)) Then
                     ' Both dates must fall in the same year. Otherwise the To date is reset to the
                     ' From date and nothing is retrieved.
                     If DatePart(DateInterval.Year, CDate(c1DateEdit1.Text)) = DatePart(DateInterval.Year, CDate(C1DateEdit2.Text)) Then
@@ -106,6 +106,7 @@ Partial Friend Class OH_SchoolDistrictTaxReport
 
         Dim listEmployeeSrc As List(Of PR_EmployeeInfo) = (From e In dbContext.PR_EmployeeInfo
                                                            Select e).ToList
+        dbContext.Dispose()
 
         Dim listEmployee As New List(Of PR_EmployeeInfo)
 
@@ -123,7 +124,7 @@ Partial Friend Class OH_SchoolDistrictTaxReport
                 Using reader As SqlCeDataReader = cm.ExecuteReader()
                     While reader.Read
                         Dim strCurAddCode As String = String.Empty
-                        Dim strCheckID As String = reader("ID").ToString()
+                        Dim strCheckID As String = reader("IdEmployee").ToString()
                         listEmployee = listEmployeeSrc.Where(Function(e) e.Id = strCheckID).ToList
 
                         If listEmployee.Count = 1 Then
@@ -141,6 +142,7 @@ Partial Friend Class OH_SchoolDistrictTaxReport
 
     Private Sub RetrieveInfomation()
         Dim strReportCode As String = "OH"
+        If Not IsDate(c1DateEdit1.Text) OrElse Not IsDate(C1DateEdit2.Text) Then Exit Sub
         Dim datFirstQuarter As Date = DateTime.Parse(c1DateEdit1.Text)
         Dim datSecondQuarter As Date = DateTime.Parse(C1DateEdit2.Text)
         ' Must run before the query so the list shows the district codes just written to the
@@ -193,6 +195,10 @@ Partial Friend Class OH_SchoolDistrictTaxReport
                 Next
             End If
         Catch ex As Exception
+            C1FlexGrid1.Rows.Count = 1
+            MsgBox("LOAD REPORT ERROR:" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            dbContext.Dispose()
         End Try
     End Sub
 End Class
