@@ -192,6 +192,8 @@ Partial Class AK_TQ01C
         Dim temptxt As String = ""
 
         Dim line As Integer = 0
+        Dim image1 As Image = Nothing
+        Dim image2 As Image = Nothing
 
         Try
             Dim rect As Rectangle = C1PictureBox1.Bounds
@@ -205,9 +207,7 @@ Partial Class AK_TQ01C
                 Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim image1 As Image
-
-            image1 = Image.FromHbitmap(My.Resources.AK_TQ01C_26.GetHbitmap())
+            image1 = My.Resources.AK_TQ01C_26
 
             ' The form image is drawn first so that every string drawn after it lies on top.
             C1PdfDocument1.DrawImage(image1, C1PdfDocument1.PageRectangle)
@@ -407,9 +407,7 @@ Partial Class AK_TQ01C
                 TabControl1.SelectedIndex = 1
                 C1PdfDocument1.NewPage()
 
-                Dim image2 As Image
-
-                image2 = Image.FromHbitmap(My.Resources.TQ01C_Continuation_Sheet.GetHbitmap())
+                image2 = My.Resources.TQ01C_Continuation_Sheet
 
                 C1PdfDocument1.DrawImage(image2, C1PdfDocument1.PageRectangle)
                 stringFormatClass.LineAlignment = StringAlignment.Center
@@ -531,6 +529,11 @@ Partial Class AK_TQ01C
             ' This runs whether or not printing failed, so the PDF exists only until
             ' StartAndWaitProcess returns or an error occurs.
             If File.Exists(resultFile) Then My.Computer.FileSystem.DeleteFile(resultFile)
+            If image1 IsNot Nothing Then image1.Dispose()
+            If image2 IsNot Nothing Then image2.Dispose()
+            myfont.Dispose()
+            stringFont.Dispose()
+            stringFormatClass.Dispose()
         End Try
     End Sub
 
