@@ -121,8 +121,9 @@ Friend Class AR_AR3MAR
         C1PdfDocument1.Clear()
         r = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
+        Dim imgReport As Image = Nothing
         Try
-            Dim imgReport As Image = System.Drawing.Image.FromHbitmap(My.Resources.AR3MAR.GetHbitmap)
+            imgReport = My.Resources.AR3MAR
             C1PdfDocument1.DrawImage(imgReport, C1PdfDocument1.PageRectangle)
 
             ''Print
@@ -277,6 +278,7 @@ Friend Class AR_AR3MAR
             If IO.File.Exists(TempReportFile) Then
                 My.Computer.FileSystem.DeleteFile(TempReportFile)
             End If
+            If imgReport IsNot Nothing Then imgReport.Dispose()
 
         End Try
 
