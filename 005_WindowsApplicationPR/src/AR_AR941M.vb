@@ -99,9 +99,10 @@ Friend Class AR_AR941M
         Dim rc As RectangleF = C1PdfDocument1.PageRectangle
 
         Dim strFormat As New StringFormat
+        Dim img As Image = Nothing
 
         Try
-            Dim img As Image = Image.FromHbitmap(My.Resources.AR941M.GetHbitmap())
+            img = My.Resources.AR941M
             ' The form image is drawn first so that the text lies on top of it.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
@@ -172,6 +173,11 @@ Friend Class AR_AR941M
             If File.Exists(strFilePath) Then
                 My.Computer.FileSystem.DeleteFile(strFilePath)
             End If
+            If img IsNot Nothing Then img.Dispose()
+            herderFont.Dispose()
+            herderFont1.Dispose()
+            smallFont.Dispose()
+            hugeFont.Dispose()
         End Try
 
     End Sub
