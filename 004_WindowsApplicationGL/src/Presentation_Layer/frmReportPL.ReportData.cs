@@ -66,7 +66,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     // Moves the index past the entries just copied under this sub-header so they
                     // are not emitted again as plain rows. This relies on them following the
                     // sub-header directly in accountEntries.
-                    index = index + plTableList1.Count + 1;
+                    index = index + plTableList1.Count;
                 }
                 else
                 {
