@@ -1,0 +1,136 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Reflection;
+using WindowsApplication_GL.Business_Layer;
+using WindowsApplication_GL.Presentation_Layer;
+
+namespace GL.Tests
+{
+    /// <summary>
+    /// What the income statements print: an account after a consolidated one, the beginning
+    /// inventory of a period that starts mid-month, and the older comparative statement's prior
+    /// period for a fiscal year that ends on 29 February. Each case puts back what it changes.
+    /// </summary>
+    [Collection("GL company")]
+    public class ProfitAndLossStatementTests
+    {
+        private readonly GLCompany company;
+
+        public ProfitAndLossStatementTests(GLCompany company)
+        {
+            this.company = company;
+        }
+
+        [Fact]
+        public void IncomeStatement_AfterAnAccountConsolidatedThruANumberNoAccountHas_ListsTheNextAccount()
+        {
+            // Payroll Taxes (7020) consolidates through 7500; the next account is Rent (7510),
+            // with June's rent of 400.
+            SetConsolidateThru(7020, 7500);
+            try
+            {
+                frmReportPLNew report = new frmReportPLNew();
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), optionsChosen = "IS1|" };
+                GLCompany.Call(report, "GetAllAccountEntries", options);
+
+                var rows = (List<ReportPLTable>)GLCompany.Call(report, "buildDataForPLReport", options);
+
+                Assert.Equal(400m, rows.Single(r => r.accountName.Trim() == "Rent").fromToAccountTotal);
+            }
+            finally
+            {
+                SetConsolidateThru(7020, 0);
+            }
+        }
+
+        [Fact]
+        public void ComparativeStatement_ForAFiscalYearEndingOnTheTwentyNinthOfFebruary_ComparesWithThePrecedingFiscalYear()
+        {
+            // The older comparative statement's period dates for the fiscal year March 2023 to
+            // 29 February 2024: the prior period is March 2022 to 28 February 2023.
+            SetYearEnd("2");
+            try
+            {
+                frmReportPLComparative report = new frmReportPLComparative();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2023, 3, 1), endDate = new DateTime(2024, 2, 29), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+
+                var dates = (List<DateTime>)GLCompany.Call(report, "setPeriodDates", options);
+
+                Assert.Equal(new DateTime(2022, 3, 1), dates[2]);
+                Assert.Equal(new DateTime(2023, 2, 28), dates[3]);
+            }
+            finally
+            {
+                SetYearEnd("12");
+            }
+        }
+
+        [Fact]
+        public void IncomeStatement_FromMidMonth_CountsTheMonthsEarlierInventoryInTheBeginningInventory()
+        {
+            // Inventory (type 8) bought on 5 June 2026; the statement runs from 15 to 30 June with
+            // inventory printed, so the beginning inventory holds the 300 bought before the 15th.
+            long[] accounts;
+            using (MyDatabaseContext db = company.Db())
+            {
+                long group = db.GL_ChartOfAccounts.Single(c => c.AccountNumber == 5010).IdGroup.Value;
+                accounts = new[] { (5030, "Inventory", 8), (5040, "Beginning Inventory", 9), (5050, "Ending Inventory", 10) }.Select(a =>
+                {
+                    GL_ChartOfAccounts account = new GL_ChartOfAccounts { AccountNumber = a.Item1, AccountName = a.Item2, IdGroup = group, AccountActive = true, AccountCashFlow = 0, AccountConsolidateThru = 0, AccountType = (short)a.Item3 };
+                    db.GL_ChartOfAccounts.InsertOnSubmit(account);
+                    db.SubmitChanges();
+                    return account.Id;
+                }).ToArray();
+                db.GL_Setup.Single().PrintInventoryPL = true;
+                db.SubmitChanges();
+                GLCompany.PostEntry(db, new DateTime(2026, 6, 5), "Stock bought", 5030, 1010, 300m);
+            }
+            try
+            {
+                frmReportPLNew report = new frmReportPLNew();
+                report.GetType().GetField("inventorySetup", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, true);
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 15), endDate = new DateTime(2026, 6, 30), optionsChosen = "IS1|" };
+                GLCompany.Call(report, "GetAllAccountEntries", options);
+
+                var rows = (List<ReportPLTable>)GLCompany.Call(report, "buildDataForPLReport", options);
+
+                Assert.Equal(300m, rows.Single(r => r.accountName.Trim() == "Beginning Inventory").fromToAccountTotal);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Setup.Single().PrintInventoryPL = false;
+                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "Stock bought");
+                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    db.SubmitChanges();
+                    db.GL_ChartOfAccounts.DeleteAllOnSubmit(db.GL_ChartOfAccounts.Where(c => accounts.Contains(c.Id)));
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        private void SetConsolidateThru(double account, double thru)
+        {
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_ChartOfAccounts.Single(c => c.AccountNumber == account).AccountConsolidateThru = thru;
+                db.SubmitChanges();
+            }
+        }
+
+        private void SetYearEnd(string month)
+        {
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_Setup.Single().BusinessYearEnd = month;
+                db.SubmitChanges();
+            }
+        }
+    }
+}
