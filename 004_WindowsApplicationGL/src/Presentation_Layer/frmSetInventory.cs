@@ -447,7 +447,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                 txtSetEndingBalance.Focus();
             }
 
-            if (txtSetEndingBalance.Text == string.Empty)
+            decimal endingBalance;
+            if (txtSetEndingBalance.Text == string.Empty || !decimal.TryParse(txtSetEndingBalance.Text, out endingBalance))
             {
                 MessageBox.Show("Set Ending Balance is required.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 txtSetEndingBalance.Focus();
