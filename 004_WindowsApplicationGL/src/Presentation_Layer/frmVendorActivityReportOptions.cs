@@ -629,10 +629,19 @@ namespace WindowsApplication_GL.Presentation_Layer
                     }
                 }
 
-                // Find must match here: a null result throws on .id. cmbVendorCodeHandler clears
-                // any vendor text that does not match.
+                // Vendor text that does not match any vendor is refused here, since typed text
+                // may not have passed through cmbVendorCodeHandler.
                 if (cmbVendorId.Text != string.Empty)
-                    userOptions.idVendor = vendors.Find(i => i.vendorID == cmbVendorId.Text).id;
+                {
+                    MainVendorTable vendor = vendors.Find(i => i.vendorID == cmbVendorId.Text);
+                    if (vendor == null)
+                    {
+                        MessageBox.Show("Vendor Id not found. Please try again.", "GL Financial Reports Page", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                        cmbVendorId.Focus();
+                        return;
+                    }
+                    userOptions.idVendor = vendor.id;
+                }
 
                 // With no accounts chosen, the range runs from the header account of gcoas[0] to
                 // the total account of gcoas[11]. gcoas must hold at least twelve entries or this
