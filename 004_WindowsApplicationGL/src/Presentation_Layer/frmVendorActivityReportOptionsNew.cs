@@ -635,9 +635,20 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
 
             // The vendor text is looked up by vendorID in the list loaded by the last
-            // initCmbVendorId call.
+            // initCmbVendorId call; typed text that matches no vendor is refused.
             if (cmbVendorId.Text != String.Empty)
-                userOptions.idVendor = vendors.Find(i => i.vendorID == cmbVendorId.Text).id;
+            {
+                MainVendorTable vendor = vendors.Find(i => i.vendorID == cmbVendorId.Text);
+                if (vendor == null)
+                {
+                    MessageBox.Show("Sorry, this entry cannot be found. Please, type your entry in or simply use the drop down to get a list of choices from which to choose.",
+                                    "Invalid Vendor Code Entered ...",
+                                    MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    cmbVendorId.Focus();
+                    return;
+                }
+                userOptions.idVendor = vendor.id;
+            }
 
             // There are four cases. With neither account, all groups are used. With one account,
             // start and end are the same number. With both, the range runs from debit to credit.
