@@ -459,11 +459,11 @@ namespace WindowsApplication_GL.Presentation_Layer
                 grdAccounts[grdAccounts.Row, "accountName"] = null;
                 grdAccounts[grdAccounts.Row, "dept"] = string.Empty;
                 // When the total is exceeded, the current row is cleared and the cursor goes back
-                // to row 1, but the amount left is shown as zero rather than worked out again from
-                // the remaining rows.
+                // to row 1, and the amount left is worked out again from the remaining rows.
                 grdAccounts.Select(1, grdAccounts.Cols["accountNumber"].Index);
-                txtAmountLeft.Text = "0.00";
-                txtAmountLeft.Value = 0;
+                leftOver = YECloseOutAmount - amountColumnTotals();
+                txtAmountLeft.Value = leftOver;
+                txtAmountLeft.Text = leftOver.ToString("#0.00");
             }
             else
             {
@@ -506,8 +506,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 grdAccounts[grdAccounts.Row, "accountNumber"] = null;
                 grdAccounts[grdAccounts.Row, "accountName"] = null;
                 grdAccounts[grdAccounts.Row, "dept"] = string.Empty;
-                txtAmountLeft.Text = "0.00";
-                txtAmountLeft.Value = 0;
+                leftOver = YECloseOutAmount - amountColumnTotals();
+                txtAmountLeft.Value = leftOver;
+                txtAmountLeft.Text = leftOver.ToString("#0.00");
                 grdAccounts.Select(1, grdAccounts.Cols["accountNumber"].Index);
             }
             else
@@ -589,9 +590,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             if (e.KeyChar == (char)Keys.Enter)
             {
-                grdAccounts.Focus();
-                activeGridCellBackground(grdAccounts, 1, grdAccounts.Cols["accountnumber"].Index); //row, col
-                dateYearEndMonthHandler();
+                btnCalculateCloseOutAmount_Click(sender, EventArgs.Empty);
                 e.Handled = true;
             }
         }
@@ -913,7 +912,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 if (grdAccounts[i, "accountNumber"] != null)
                 {
-                    if (grdAccounts[i, "accountNumber"] as string == string.Empty || grdAccounts[i, "accountName"] as string == string.Empty)
+                    // Every row with an account cell is checked, filled in or cleared by a refused pick.
                     {
                         if (grdAccounts[i, "amount"] == null)
                         {
