@@ -1,9 +1,9 @@
 ''' <summary>
-''' Issue 51: the purge keeps invoices dated after its as-of date, and a sales person's edits are
-''' saved when the state was cleared.
+''' Issue 51: the purge keeps invoices dated after its as-of date, a sales person's edits are saved
+''' when the state was cleared, and a statement carries its running balance to the next page.
 ''' </summary>
 <Collection("AR")>
-Public Class PurgeDateAndSalesPersonEditTests
+Public Class PurgeSalesPersonAndStatementTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
@@ -58,5 +58,27 @@ Public Class PurgeDateAndSalesPersonEditTests
             Assert.Equal("Jones", db.AR_SalesPeople.Single().LName)
             Assert.Equal("", db.AR_SalesPeople.Single().Main_AddressInfo.State)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Statements_Print_OfMoreRowsThanAPageHolds_CarriesTheRunningBalanceForward()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        For k = 0 To 22
+            co.AddInvoice(id, CStr(2000 + k), Today.AddDays(k - 22), 10D)
+        Next
+        Dim text As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.RibbonButton29),
+                   Company.On(Of AR_Statements)(Sub(f)
+                                                    f.dpFromDate.Value = Today.AddMonths(-1)
+                                                    f.btnPrint.PerformClick()
+                                                End Sub),
+                   Company.On(Of AR_PdfView)(Sub(f)
+                                                 text = Company.PdfText(f.fileName.Replace("\", "/"))
+                                                 f.Close()
+                                             End Sub),
+                   Company.On(Of AR_Statements)(Sub(f) f.Close()))
+        ' A page holds 21 rows of 10.00, so 210.00 is carried to the second page.
+        Assert.Matches("BALANCE CARRIED FORWARD ===> +\$210\.00", text)
+        Assert.Contains("$ 210.00", text)
     End Sub
 End Class
