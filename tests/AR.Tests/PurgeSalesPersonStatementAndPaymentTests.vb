@@ -1,9 +1,10 @@
 ''' <summary>
 ''' Issue 51: the purge keeps invoices dated after its as-of date, a sales person's edits are saved
-''' when the state was cleared, and a statement carries its running balance to the next page.
+''' when the state was cleared, a statement carries its running balance to the next page, and a
+''' deleted payment gives each credit it drew on back its own amount.
 ''' </summary>
 <Collection("AR")>
-Public Class PurgeSalesPersonAndStatementTests
+Public Class PurgeSalesPersonStatementAndPaymentTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
@@ -80,5 +81,36 @@ Public Class PurgeSalesPersonAndStatementTests
         ' A page holds 21 rows of 10.00, so 210.00 is carried to the second page.
         Assert.Matches("BALANCE CARRIED FORWARD ===> +\$210\.00", text)
         Assert.Contains("$ 210.00", text)
+    End Sub
+
+    <Fact>
+    Public Sub Payments_Delete_OfAPaymentDrawingOnTwoCredits_GivesEachCreditBackItsOwnAmount()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        Using db = co.Db()
+            Dim first As New AR_Credits With {.CustomerID = id, .CreditAmount = 100D, .CreditCurrentBalance = 70D, .CreditDate = Today, .CreditTypeInfo = 0}
+            Dim second As New AR_Credits With {.CustomerID = id, .CreditAmount = 50D, .CreditCurrentBalance = 30D, .CreditDate = Today, .CreditTypeInfo = 0}
+            Dim payment As New AR_Payments With {.CustomerID = id, .PaymentAmount = 50D, .PaymentDate = Today, .PaymentCheckNumber = "901", .PaymentUsed = False, .GLPosted = False}
+            payment.AR_PaymentDetails.Add(New AR_PaymentDetails With {.PaymentType = 3, .PaymentAmount = 30D})
+            payment.AR_PaymentDetails.Add(New AR_PaymentDetails With {.PaymentType = 3, .PaymentAmount = 20D})
+            db.AR_Credits.InsertOnSubmit(first)
+            db.AR_Credits.InsertOnSubmit(second)
+            db.AR_Payments.InsertOnSubmit(payment)
+            db.SubmitChanges()
+            first.AR_CreditDetails.Add(New AR_CreditDetails With {.Amount = 30D, .Date = Today, .PaymentPostID = CStr(payment.Id)})
+            second.AR_CreditDetails.Add(New AR_CreditDetails With {.Amount = 20D, .Date = Today, .PaymentPostID = CStr(payment.Id)})
+            db.SubmitChanges()
+        End Using
+        co.Driving(Sub() co.Press(co.Main.rbtnPayments),
+                   Company.On(Of AR_PaymentActivitiesForm)(Sub(f)
+                                                               f.rbShowAll.Checked = True
+                                                               f.fgrPayments.Select(f.fgrPayments.Rows.Count - 1, 2)
+                                                               f.btnDelete.PerformClick()
+                                                               f.Close()
+                                                           End Sub))
+        Using db = co.Db()
+            Assert.Empty(db.AR_Payments)
+            Assert.Empty(db.AR_CreditDetails)
+            Assert.Equal({100D, 50D}, db.AR_Credits.OrderBy(Function(c) c.Id).Select(Function(c) CDec(c.CreditCurrentBalance)).ToArray)
+        End Using
     End Sub
 End Class
