@@ -292,7 +292,7 @@ namespace TorsaVan
             DMISCdata.e1099MISC_DetailAttorneyGrossProceedsPaidAmt = validator.Get1099AmountValue(current1099.Field11, companyID, ref errorlist);
             DMISCdata.e1099MISC_DetailFishPurchasedForResaleAmt = validator.Get1099AmountValue(current1099.Field23, companyID, ref errorlist);
             DMISCdata.e1099MISC_DetailSection409ADeferralsAmt = validator.Get1099AmountValue(current1099.Field13, companyID, ref errorlist);
-            DMISCdata.e1099MISC_DetailCashTipsAmt = validator.Get1099AmountValue(current1099.Field15, companyID, ref errorlist);
+            DMISCdata.e1099MISC_DetailCashTipsAmt = validator.Get1099AmountValue(current1099.Field23, companyID, ref errorlist);
             // The occupation code is Field24 joined to Field25, with spaces trimmed at both ends.
             // For example, "12 " + "3 " gives "12 3". It is set only when Field24 has content, so
             // a value in Field25 alone is ignored.
