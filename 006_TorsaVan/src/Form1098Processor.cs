@@ -132,10 +132,12 @@ namespace TorsaVan
             {
                 data.e1098_DetailPropAddrSameBorrowerAddrInd = StringLookup.eHJNYN113(5946);
                 // Free text is used when any of Field8, 10, 11 or 12 is non-empty and Field9 lacks
-                // the marker. When this test fails because those four are all empty, Field8 is
-                // empty and the structured address below is skipped. So that address is filled
-                // only when Field9 contains the marker and Field8 has text.
-                if ((current1099.Field8 != "" || current1099.Field10 != "" || current1099.Field11 != "" || current1099.Field12 != "") && !current1099.Field9.Contains(StringLookup.eHJNYN113(5952)))
+                // the marker, unless Field8, 9 and 10 are all set (street, second line, city/state/ZIP).
+                // When this test fails because those four are all empty, Field8 is empty and the
+                // structured address below is skipped. So that address is filled only when Field8
+                // has text and Field9 contains the marker or Field9 and Field10 are both set.
+                if ((current1099.Field8 != "" || current1099.Field10 != "" || current1099.Field11 != "" || current1099.Field12 != "") && !current1099.Field9.Contains(StringLookup.eHJNYN113(5952))
+                    && !(!String.IsNullOrEmpty(current1099.Field8) && !String.IsNullOrEmpty(current1099.Field9) && !String.IsNullOrEmpty(current1099.Field10)))
                 {
                     if (!String.IsNullOrEmpty(current1099.Field8))
                     {
