@@ -34,16 +34,15 @@ namespace TorsaVan
             this.strTaxYear = strYear;
             // Reset so the per-company increment starts from zero on every call.
             this.documentCount = 0;
+            this.m_scheduleAdataList = new List<_943ScheduleA>();
             batch.data = new Form943Data();
             batch.datalist = new List<Form943Data>();
             // Companies are processed in list order, and each id, duplicates included, adds its
             // own record. A null list throws. An empty list returns an empty result and leaves the
             // schedule field as it was.
             lstEmpList.ForEach(new Action<string>(batch.ProcessEmployee));
-            // The out list is the generator's own field, and only a company whose semiweekly
-            // indicator matches replaces it. After a run it holds the rows of the last such
-            // company, the rows left by an earlier call on this instance, or the initial empty
-            // list.
+            // The out list is the generator's own field, emptied at the start of each call; every
+            // company whose semiweekly indicator matches adds its rows to it.
             scheduleAdataList = this.m_scheduleAdataList;
             return batch.datalist;
         }
@@ -457,7 +456,8 @@ namespace TorsaVan
                 // Semiweekly reads pass section 3 and monthly reads pass section 2, for the
                 // schedule rows and the month totals alike. Keep each key id paired with its
                 // section number when adding or moving a field.
-                this.m_scheduleAdataList = util.get943ScheduleA(xmlFile, StringLookup.GetString(25202), 3);
+                formData.scheduleA = util.get943ScheduleA(xmlFile, StringLookup.GetString(25202), 3);
+                this.m_scheduleAdataList.AddRange(formData.scheduleA);
                 fieldValue = util.get943Field(xmlFile, StringLookup.GetString(25212), 3, "", "");
                 if (fieldValue == "")
                 {
