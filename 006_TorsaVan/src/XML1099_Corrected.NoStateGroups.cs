@@ -640,10 +640,11 @@ namespace TorsaVan
 
             xmlWriter.WriteStartElement("Recipient");
 
-            // For TIN type "1", no TIN element is written, only TINType and the person name. The
+            // For TIN type "1" the TIN, TINType and the person name are written. The
             // summary records the TIN as withheld.
             if (genericData.DetailRecepientTINSubmittedTypeCD == "1")
             {
+                xmlWriter.WriteElementString("TIN", genericData.DetailRecepientTIN);
                 xmlWriter.WriteElementString("TINType", genericData.DetailRecepientTINSubmittedTypeCD);
                 xmlWriter.WriteStartElement("RecipientPersonNm");
                 xmlWriter.WriteElementString("PersonFirstNmLine", genericData.DetailRecepientPersonFirstNm);
