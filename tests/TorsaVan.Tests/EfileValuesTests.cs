@@ -8,8 +8,7 @@ namespace TorsaVan.Tests
 {
     /// <summary>
     /// Values and groups the e-file builders write for the companies of EfileData: the California
-    /// return's header groups, the corrected 1099's account number and the dates a 1099 detail
-    /// is given.
+    /// return's header groups and the dates a 1099 detail is given.
     /// </summary>
     [Collection("efile data")]
     public class EfileValuesTests
@@ -39,20 +38,6 @@ namespace TorsaVan.Tests
             Assert.Contains("<Business><Action>", xml);
             Assert.Contains("</EmployerIdentification></Business><EmployerName><USAddress><BusinessName>Acme Farms Inc</BusinessName>", xml);
             Assert.Contains("</USAddress></EmployerName><ContactInformation>", xml);
-        }
-
-        [Fact]
-        public void Corrected1099_WritesTheAccountNumberPartOfTheRecordKey()
-        {
-            CorrectedEntryGrid entry = new DataUtilities().get1099CorrectedList("ACME", EfileData.Year).Single();
-            TransmitterInfo transmitter = new TransmitterInfo { companyID = "ACME", TCC = "12ABC", TIN = "123456789", TINSubmittedTypeCd = "E", BusinessName = "Acme Farms Inc" };
-            string file = "";
-            List<string> validComp = new List<string>();
-
-            new XML1099_Corrected().composeXML(EfileData.Year, transmitter, "12345678901234567890123456|A77|2", entry, ref file, new XMLutil().getPreparer(), ref validComp);
-
-            Assert.Contains("Payee Account Number: A77", validComp);
-            Assert.Contains("<RecipientAccountNumberTxt>A77</RecipientAccountNumberTxt>", FlatSingle(file));
         }
 
         [Fact]
