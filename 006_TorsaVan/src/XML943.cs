@@ -148,9 +148,6 @@ namespace TorsaVan
                 // field rather than the loop variable, so moving this line down would validate and
                 // write the previous company.
                 data943 = data;
-                // Every company in the run gets the same Schedule A list that createXML filled in,
-                // and ComposeScheduleA reads that same field.
-                data943.scheduleA = scheduleADataList;
 
                 // strFileName is a field that createNewXML opens directly, so it has to be set
                 // before that call. Every file in one run shares the same random suffix and
@@ -702,7 +699,8 @@ namespace TorsaVan
 
             // Months are written in list order. Each month becomes MonthCd, then its daily group,
             // then its monthly total, as siblings inside MonthlyTaxLiabilityGrp.
-            foreach (_943ScheduleA _941A in scheduleADataList)
+            // The rows are the company's own, which the builder keeps on its return.
+            foreach (_943ScheduleA _941A in data943.scheduleA ?? scheduleADataList)
             {
                 // An unrecognized month code writes no MonthCd, but the daily group is still
                 // written below.
