@@ -94,7 +94,7 @@ namespace TorsaVan
                 }
             }
             data.e1099S_DetailTotalGrossProceedsAmt = validator.Get1099AmountValue(current1099.Field2,companyID, ref errorlist);
-            if (current1099.Field3 != "")
+            if (current1099.Field3 + current1099.Field4 + current1099.Field5 != "")
             {
                 // Joins Field3 to Field5 with commas. An empty Field4 or Field5 still leaves its
                 // comma, as in "12 Oak St,,".
@@ -199,7 +199,7 @@ namespace TorsaVan
                     
                 }
                 data.e1099S_DetailTotalGrossProceedsAmt = validator.Get1099AmountValue(current1099.Field2, companyID, ref errorlist);
-                if (current1099.Field3 != "")
+                if (current1099.Field3 + current1099.Field4 + current1099.Field5 != "")
                 {
                     // As in the overload above, Field3 to Field5 are joined with commas, but unlike it
                     // the digital-asset, cash proceeds and acquired-date fields are not filled
