@@ -74,7 +74,7 @@ Partial Class WA_IndustrialInsuranceReport
     Private Sub C1DateEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = Keys.Return Then
             If IsDate(C1DateEdit2.Text) Then
-                If IsDate(c1DateEdit1.Text) < IsDate(C1DateEdit2.Text) Then
+                If IsDate(c1DateEdit1.Text) AndAlso CDate(c1DateEdit1.Text) > CDate(C1DateEdit2.Text) Then
                     C1DateEdit2.Value = c1DateEdit1.Value
                     SendKeys.Send("{Tab}")
                     RetrieveInfomation()
