@@ -45,7 +45,7 @@ Friend Class PR_LocalReport
     Private Sub C1DateEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = 13 Then
             If IsDate(C1DateEdit2.Text) Then
-                If IsDate(c1DateEdit1.Text) > IsDate(C1DateEdit2.Text) Then
+                If Not IsDate(c1DateEdit1.Text) OrElse CDate(c1DateEdit1.Text) > CDate(C1DateEdit2.Text) Then
                     C1DateEdit2.Value = c1DateEdit1.Value
                     System.Windows.Forms.SendKeys.Send("{END}+{LEFT 2}")
                     NewRetrieveInfomation()
