@@ -237,7 +237,7 @@ Class PR_ListEntries
     Private Sub C1DateEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = Keys.Enter Then
             If IsDate(C1DateEdit2.Text) Then
-                If IsDate(c1DateEdit1.Text) > IsDate(C1DateEdit2.Text) = False Then
+                If IsDate(c1DateEdit1.Text) AndAlso CDate(c1DateEdit1.Text) <= CDate(C1DateEdit2.Text) Then
                     SendKeys.Send("{TAB}")
                     RetrieveCheckInfomation()
                 Else
