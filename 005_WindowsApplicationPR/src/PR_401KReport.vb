@@ -122,7 +122,7 @@ Friend Class PR_401KReport
     Private Sub C1DateEdit2_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = Keys.Enter Then
             If IsDate(Me.C1DateEdit2.Text) Then
-                If IsDate(Me.c1DateEdit1.Text) > IsDate(Me.C1DateEdit2.Text) Then
+                If Not IsDate(Me.c1DateEdit1.Text) OrElse CDate(Me.c1DateEdit1.Text) > CDate(Me.C1DateEdit2.Text) Then
                     Me.C1DateEdit2.Text = Me.c1DateEdit1.Text
                     SendKeys.Send("{BACKSPACE}")
                 Else
