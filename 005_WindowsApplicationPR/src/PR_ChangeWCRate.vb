@@ -101,7 +101,7 @@ Friend Class PR_ChangeWCRate
     Private Sub C1DateEdit2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = 13 Then
             If IsDate(Me.C1DateEdit2.Text) Then
-                If IsDate(Me.c1DateEdit1.Text) < IsDate(Me.C1DateEdit2.Text) Then
+                If IsDate(Me.c1DateEdit1.Text) AndAlso CDate(Me.c1DateEdit1.Text) > CDate(Me.C1DateEdit2.Text) Then
                     Me.C1DateEdit2.Text = Me.c1DateEdit1.Text
                 End If
                 ' The rate list is reloaded each time Enter confirms a valid end date.
