@@ -181,7 +181,7 @@ Friend Class AR_DWS_ARK_209B
         Try
 
             'Print Picture Imaging'
-            Dim bmp As Image = Image.FromHbitmap(My.Resources.DWS_ARK_209B.GetHbitmap())
+            Dim bmp As Image = My.Resources.DWS_ARK_209B
             ' The form image is stretched over the whole page rectangle, and the scales assume
             ' that fit.
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
@@ -354,7 +354,7 @@ Friend Class AR_DWS_ARK_209B
                 ' The second page exists only when the second grid has rows; otherwise the PDF has
                 ' one page.
                 C1PdfDocument1.NewPage()
-                Dim bmp1 As Image = Image.FromHbitmap(My.Resources.DWS_ARK_209C.GetHbitmap())
+                Dim bmp1 As Image = My.Resources.DWS_ARK_209C
                 C1PdfDocument1.DrawImage(bmp1, C1PdfDocument1.PageRectangle)
 
 

@@ -91,7 +91,7 @@ Friend Class AZ_A1_APR_18
         Dim rc As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
         Try
-            image = Image.FromHbitmap(My.Resources._18_AZ_A1_APR_1.GetHbitmap)
+            image = My.Resources._18_AZ_A1_APR_1
             C1PdfDocument1.DrawImage(image, C1PdfDocument1.PageRectangle)
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
@@ -209,7 +209,7 @@ Friend Class AZ_A1_APR_18
 
             ' NewPage must come before the page 2 image, or that image would be drawn over page 1.
             C1PdfDocument1.NewPage()
-            image = Image.FromHbitmap(My.Resources._18_AZ_A1_APR_2.GetHbitmap)
+            image = My.Resources._18_AZ_A1_APR_2
             C1PdfDocument1.DrawImage(image, C1PdfDocument1.PageRectangle)
             ' The page 1 amounts left the alignment at Far, so it is reset here before the
             ' left-aligned text fields.

@@ -213,7 +213,7 @@ Partial Class AZ_A1_QRT
         Dim rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
         Try
-            Dim pageImage As Image = Drawing.Image.FromHbitmap(My.Resources._18_AZ_A1_QRT_1.GetHbitmap())
+            Dim pageImage As Image = My.Resources._18_AZ_A1_QRT_1
             C1PdfDocument1.DrawImage(pageImage, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = StringAlignment.Center
@@ -341,7 +341,7 @@ Partial Class AZ_A1_QRT
             C1PdfDocument1.NewPage()
 
             ' Page 2 reuses rect and sf, so both are reset below before drawing.
-            pageImage = Drawing.Image.FromHbitmap(My.Resources._18_AZ_A1_QRT_2.GetHbitmap())
+            pageImage = My.Resources._18_AZ_A1_QRT_2
             C1PdfDocument1.DrawImage(pageImage, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = StringAlignment.Center

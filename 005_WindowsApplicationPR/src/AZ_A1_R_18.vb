@@ -18,15 +18,15 @@ Friend Class AZ_A1_R_18
         ' Years outside 2021–2025 keep the 2021 image set in the designer.
         Select Case g_Year
             Case Is = 2025
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._25_AZ_A1_R.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._25_AZ_A1_R
             Case Is = 2024
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._24_AZ_A1_R.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._24_AZ_A1_R
             Case Is = 2023
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._23_AZ_A1_R.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._23_AZ_A1_R
             Case Is = 2022
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._22_AZ_A1_R.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._22_AZ_A1_R
             Case Is = 2021
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._21_AZ_A1_R.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._21_AZ_A1_R
         End Select
         ' The form image is chosen before the data is loaded. Print positions depend only on the
         ' year and the control locations.
@@ -147,15 +147,15 @@ Friend Class AZ_A1_R_18
             img = Nothing
             Select Case g_Year
                 Case Is = 2025
-                    img = System.Drawing.Image.FromHbitmap(My.Resources._25_AZ_A1_R.GetHbitmap)
+                    img = My.Resources._25_AZ_A1_R
                 Case Is = 2024
-                    img = System.Drawing.Image.FromHbitmap(My.Resources._24_AZ_A1_R.GetHbitmap)
+                    img = My.Resources._24_AZ_A1_R
                 Case Is = 2023
-                    img = System.Drawing.Image.FromHbitmap(My.Resources._23_AZ_A1_R.GetHbitmap)
+                    img = My.Resources._23_AZ_A1_R
                 Case Is = 2022
-                    img = System.Drawing.Image.FromHbitmap(My.Resources._22_AZ_A1_R.GetHbitmap)
+                    img = My.Resources._22_AZ_A1_R
                 Case Is = 2021
-                    img = System.Drawing.Image.FromHbitmap(My.Resources._21_AZ_A1_R.GetHbitmap)
+                    img = My.Resources._21_AZ_A1_R
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 

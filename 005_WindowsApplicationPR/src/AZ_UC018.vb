@@ -149,7 +149,7 @@ Friend Class AZ_UC018
         sf = New StringFormat()
 
         Try
-            Dim Image1 = Image.FromHbitmap(My.Resources._19_UC_018_1.GetHbitmap())
+            Dim Image1 = My.Resources._19_UC_018_1
             C1PdfDocument1.DrawImage(Image1, C1PdfDocument1.PageRectangle)
             If C1PictureBox1.Bounds.Location.Y < 0 Then
                 Panel1.AutoScrollPosition = New Point(0, 0)
@@ -286,7 +286,7 @@ Friend Class AZ_UC018
                 ' Page 2 is produced only when the wage list has rows.
                 TabControl1.SelectedIndex = 1
                 C1PdfDocument1.NewPage()
-                Dim Image2 = Image.FromHbitmap(My.Resources._19_UC_018_2.GetHbitmap())
+                Dim Image2 = My.Resources._19_UC_018_2
                 C1PdfDocument1.DrawImage(Image2, C1PdfDocument1.PageRectangle)
                 If C1PictureBox2.Bounds.Location.Y < 0 Then
                     Panel2.AutoScrollPosition = New Point(0, 0)

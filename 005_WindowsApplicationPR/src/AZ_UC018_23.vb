@@ -139,7 +139,7 @@ Partial Friend Class AZ_UC018_23
 
         Try
             ' The form image fills the whole page first, so the text drawn after it lands on top.
-            Dim img As Image = Image.FromHbitmap(My.Resources._23_UC_018.GetHbitmap())
+            Dim img As Image = My.Resources._23_UC_018
             Me.C1PdfDocument1.DrawImage(img, Me.C1PdfDocument1.PageRectangle)
             ' Text box Locations move when the panel is scrolled, and print positions are taken
             ' from them. Scrolling back to the top keeps the scaled coordinates matching the
@@ -278,7 +278,7 @@ Partial Friend Class AZ_UC018_23
                 Dim sum As Single = 0
                 Me.TabControl1.SelectedIndex = 1
                 Me.C1PdfDocument1.NewPage()
-                Dim img2 As Image = Image.FromHbitmap(My.Resources._19_UC_018_2.GetHbitmap)
+                Dim img2 As Image = My.Resources._19_UC_018_2
                 Me.C1PdfDocument1.DrawImage(img2, Me.C1PdfDocument1.PageRectangle)
 
                 ' Same as page 1: Panel2 is scrolled back so the Location values used below are

@@ -132,7 +132,7 @@ Partial Class CT_CT_941_20
         'CT_CT_941_20 Description
         Try
             ' The form image is drawn first so the text lies on top of it.
-            Dim myImage1 As Image = Image.FromHbitmap(My.Resources.CT_941_20.GetHbitmap)
+            Dim myImage1 As Image = My.Resources.CT_941_20
             C1PdfDocument1.DrawImage(myImage1, C1PdfDocument1.PageRectangle)
             strFormat1.LineAlignment = StringAlignment.Center
             strFormat1.Alignment = System.Drawing.StringAlignment.Near

@@ -250,7 +250,7 @@ Partial Class FL_RT6_RT6A_27
 
         Dim fmt As New StringFormat
         Try
-            FL_RT_6Image = System.Drawing.Image.FromHbitmap(My.Resources.FL_RT_6.GetHbitmap)
+            FL_RT_6Image = My.Resources.FL_RT_6
             Dim C1PictureBox1Position As Point = Me.C1PictureBox1.Bounds.Location
             ' A negative Y means Panel1 has been scrolled down; this returns it to the top.
             If C1PictureBox1Position.Y < 0 Then Panel1.AutoScrollPosition = New Point(0, 0)
@@ -558,7 +558,7 @@ Partial Class FL_RT6_RT6A_27
 
             C1PdfDocument1.NewPage()
 
-            FL_RT_6AImage = System.Drawing.Image.FromHbitmap(My.Resources.FL_RT_6A.GetHbitmap)
+            FL_RT_6AImage = My.Resources.FL_RT_6A
             Dim C1PictureBox2Position As Point = Me.C1PictureBox2.Bounds.Location
             If C1PictureBox2Position.Y < 0 Then Panel2.AutoScrollPosition = New Point(0, 0)
             C1PdfDocument1.DrawImage(FL_RT_6AImage, C1PdfDocument1.PageRectangle)
@@ -686,7 +686,7 @@ Partial Class FL_RT6_RT6A_27
                         ' Continuation pages use a different background image. That is why the
                         ' company name below sits at (227, 68) rather than (237, 72) as on the
                         ' first attachment page.
-                        FL_RT_6AImage = System.Drawing.Image.FromHbitmap(My.Resources.rt6a_alt.GetHbitmap)
+                        FL_RT_6AImage = My.Resources.rt6a_alt
                         C1PdfDocument1.DrawImage(FL_RT_6AImage, C1PdfDocument1.PageRectangle)
                         fmt.LineAlignment = StringAlignment.Center
                         fmt.Alignment = StringAlignment.Near

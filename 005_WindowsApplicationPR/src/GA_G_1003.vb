@@ -72,7 +72,7 @@ Friend Class GA_G_1003
         Try
             ' The form image goes on first, over the whole page, so the text drawn after it lies
             ' on top.
-            l_bitmap = Image.FromHbitmap(My.Resources.Resources.GA_G1003.GetHbitmap())
+            l_bitmap = My.Resources.Resources.GA_G1003
             C1PdfDocument1.DrawImage(l_bitmap, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = StringAlignment.Center

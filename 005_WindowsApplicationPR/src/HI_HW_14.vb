@@ -133,7 +133,7 @@ Friend Class HI_HW_14
 
         Dim sf As New StringFormat()
         Try
-            Dim b As Image = Image.FromHbitmap(My.Resources.Resources.HI_hw14.GetHbitmap())
+            Dim b As Image = My.Resources.Resources.HI_hw14
             C1PdfDocument1.DrawImage(b, C1PdfDocument1.PageRectangle)
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near

@@ -116,7 +116,7 @@ Partial Class HI_HW_14_19
         Dim r1 = Me.C1PdfDocument1.PageRectangle
         Dim oSF As New StringFormat()
         Try
-            Dim b As Bitmap = Bitmap.FromHbitmap(My.Resources.HI_hw14_22.GetHbitmap) 'Global resource file
+            Dim b As Bitmap = My.Resources.HI_hw14_22 'Global resource file
 
             Me.C1PdfDocument1.DrawImage(b, Me.C1PdfDocument1.PageRectangle) 'Draw background firstly
 

@@ -77,7 +77,7 @@ Friend Class HI_HW_3
         sf = New StringFormat
 
         Try
-            imageZ1 = Image.FromHbitmap(My.Resources.HI_hw3.GetHbitmap())
+            imageZ1 = My.Resources.HI_hw3
             C1PdfDocument1.DrawImage(imageZ1, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = System.Drawing.StringAlignment.Center

@@ -58,7 +58,7 @@ Partial Class HI_HW_30
         Try
             ' This is the same image as C1PictureBox1's background, which is what lets control
             ' positions be scaled onto the page.
-            Dim SourceImage As Image = Bitmap.FromHbitmap(My.Resources.HI_hw30_22.GetHbitmap)
+            Dim SourceImage As Image = My.Resources.HI_hw30_22
             C1PdfDocument1.DrawImage(SourceImage, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = StringAlignment.Center

@@ -77,7 +77,7 @@ Friend Class HI_HW_3_18
         sFormat = New StringFormat
         Try
             ' The form image fills the page first, so every string below is drawn on top of it.
-            Dim b1 As Image = Image.FromHbitmap(My.Resources.HI_hw3_18.GetHbitmap)
+            Dim b1 As Image = My.Resources.HI_hw3_18
             C1PdfDocument1.DrawImage(b1, C1PdfDocument1.PageRectangle)
             sFormat.LineAlignment = StringAlignment.Center
             sFormat.Alignment = StringAlignment.Near

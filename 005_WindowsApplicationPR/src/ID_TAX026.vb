@@ -272,7 +272,7 @@ Friend Class ID_TAX026
         '
         Try
             'Back Ground
-            Dim imgBackground As Image = System.Drawing.Image.FromHbitmap(My.Resources.ID_tax026.GetHbitmap)
+            Dim imgBackground As Image = My.Resources.ID_tax026
             '
             C1PdfDocument1.DrawImage(imgBackground, C1PdfDocument1.PageRectangle)
             '

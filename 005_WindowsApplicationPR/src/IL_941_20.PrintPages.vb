@@ -63,11 +63,11 @@ Partial Class IL_941_20
          ' Only 2021 to 2023 have page images. Any other g_Year leaves ImportedImage as Nothing.
          Select Case g_Year
             Case Is = 2023
-               ImportedImage = Image.FromHbitmap(My.Resources.IL_941_23_1.GetHbitmap)
+               ImportedImage = My.Resources.IL_941_23_1
             Case Is = 2022
-               ImportedImage = Image.FromHbitmap(My.Resources.IL_941_22_1.GetHbitmap)
+               ImportedImage = My.Resources.IL_941_22_1
             Case Is = 2021
-               ImportedImage = Image.FromHbitmap(My.Resources.IL_941_21_1.GetHbitmap)
+               ImportedImage = My.Resources.IL_941_21_1
          End Select
          ' The scanned page fills the whole page and is drawn first, so the entered values sit on
          ' top of it.
@@ -217,11 +217,11 @@ Partial Class IL_941_20
          C1PdfDocument1.NewPage()
          Select Case g_Year
             Case Is = 2023
-               ImportedImage = Image.FromHbitmap(My.Resources.IL_941_23_2.GetHbitmap)
+               ImportedImage = My.Resources.IL_941_23_2
             Case Is = 2022
-               ImportedImage = Image.FromHbitmap(My.Resources.IL_941_22_2.GetHbitmap)
+               ImportedImage = My.Resources.IL_941_22_2
             Case Is = 2021
-               ImportedImage = Image.FromHbitmap(My.Resources.IL_941_21_2.GetHbitmap)
+               ImportedImage = My.Resources.IL_941_21_2
          End Select
          Me.C1PdfDocument1.DrawImage(ImportedImage, C1PdfDocument1.PageRectangle)
 

@@ -43,14 +43,14 @@ Partial Friend Class IL_941_20
         ' background.
         Select Case g_Year
             Case 2023
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_23_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_23_2.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.IL_941_23_1
+                C1PictureBox2.BackgroundImage = My.Resources.IL_941_23_2
             Case 2022
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_22_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_22_2.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.IL_941_22_1
+                C1PictureBox2.BackgroundImage = My.Resources.IL_941_22_2
             Case 2021
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_21_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_21_2.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.IL_941_21_1
+                C1PictureBox2.BackgroundImage = My.Resources.IL_941_21_2
         End Select
 
         ' Calculate reads these boxes by position, so this order must be kept. The arrays have to

@@ -82,9 +82,9 @@ Partial Class IL_941_24
                 Case 2
                     myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "IL_941_26.JPG")
                 Case 1
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_941_25_1.GetHbitmap)
+                    myImage = My.Resources.IL_941_25_1
                 Case 0
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_941_24_1.GetHbitmap)
+                    myImage = My.Resources.IL_941_24_1
             End Select
 
             ' The form image is drawn first over the whole page so every string drawn after it
@@ -280,9 +280,9 @@ Partial Class IL_941_24
                 Case 2
                     myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "IL_941_26_2.JPG")
                 Case 1
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_941_25_2.GetHbitmap)
+                    myImage = My.Resources.IL_941_25_2
                 Case 0
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_941_24_2.GetHbitmap)
+                    myImage = My.Resources.IL_941_24_2
             End Select
             C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
 

@@ -44,14 +44,14 @@ Partial Class IL_941_24
         ' A year other than 2024, 2025 or 2026 leaves both form backgrounds unset.
         Select Case g_Year
             Case 2026
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_26_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_26_2.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.IL_941_26_1
+                C1PictureBox2.BackgroundImage = My.Resources.IL_941_26_2
             Case 2025
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_25_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_25_2.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.IL_941_25_1
+                C1PictureBox2.BackgroundImage = My.Resources.IL_941_25_2
             Case 2024
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_24_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.IL_941_24_2.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.IL_941_24_1
+                C1PictureBox2.BackgroundImage = My.Resources.IL_941_24_2
         End Select
 
         ' Calculate addresses these boxes by index, so the order must stay TextBox11 through

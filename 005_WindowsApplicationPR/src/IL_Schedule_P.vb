@@ -61,7 +61,7 @@ Partial Class IL_Schedule_P
         Dim sf As New StringFormat()
 
         Try
-            Dim bmp As Drawing.Image = Image.FromHbitmap(My.Resources.IL_Schedule_P.GetHbitmap)
+            Dim bmp As Drawing.Image = My.Resources.IL_Schedule_P
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 
             '21Sep2015 - Changing to 100% scale of monitor

@@ -9,11 +9,11 @@ Friend Class IL_Schedule_P_21
 
         Select Case g_Year
             Case 2023
-                Me.C1PictureBox1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.IL_Schedule_P_23.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.IL_Schedule_P_23
             Case 2022
-                Me.C1PictureBox1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.IL_Schedule_P_22.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.IL_Schedule_P_22
             Case 2021
-                Me.C1PictureBox1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.IL_Schedule_P_21.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.IL_Schedule_P_21
             Case Else
 
         End Select
@@ -82,11 +82,11 @@ Friend Class IL_Schedule_P_21
             Dim NewimgPDF As Image = Nothing
             Select Case g_Year
                 Case 2023
-                    NewimgPDF = Image.FromHbitmap(My.Resources.IL_Schedule_P_23.GetHbitmap)
+                    NewimgPDF = My.Resources.IL_Schedule_P_23
                 Case 2022
-                    NewimgPDF = Image.FromHbitmap(My.Resources.IL_Schedule_P_22.GetHbitmap)
+                    NewimgPDF = My.Resources.IL_Schedule_P_22
                 Case 2021
-                    NewimgPDF = Image.FromHbitmap(My.Resources.IL_Schedule_P_21.GetHbitmap)
+                    NewimgPDF = My.Resources.IL_Schedule_P_21
                 Case Else
             End Select
 

@@ -9,12 +9,12 @@ Partial Class IL_Schedule_P_24
         ' Years outside 2024 to 2026 keep the designer image, which is the 2024 form.
         Select Case g_Year
             Case 2026
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_Schedule_P_26.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.IL_Schedule_P_26
 
             Case 2025
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_Schedule_P_25.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.IL_Schedule_P_25
             Case 2024
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.IL_Schedule_P_24.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.IL_Schedule_P_24
 
         End Select
 
@@ -103,9 +103,9 @@ Partial Class IL_Schedule_P_24
                 Case 2026
                     img = System.Drawing.Image.FromFile(g_strPayrollImagePath & IO.Path.Combine("年度文件", "Form_Ref_IL", "IL_Schedule_P_26.jpg"))
                 Case 2025
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.IL_Schedule_P_25.GetHbitmap)
+                    img = My.Resources.IL_Schedule_P_25
                 Case 2024
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.IL_Schedule_P_24.GetHbitmap)
+                    img = My.Resources.IL_Schedule_P_24
 
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

@@ -15,9 +15,9 @@ Partial Class IL_UI_340
             Case 2023
                 ' Tax year 2023 uses its own form image. PrintReport picks the same image, so the
                 ' two Select blocks must stay in step.
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_UI_340_23.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.IL_UI_340_23
             Case Else
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.IL_UI_340.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.IL_UI_340
         End Select
         RetrieveInfomation()
     End Sub
@@ -151,9 +151,9 @@ Partial Class IL_UI_340
             Dim backgroundimage As Image
             Select Case g_Year
                 Case 2023
-                    backgroundimage = Image.FromHbitmap(My.Resources.IL_UI_340_23.GetHbitmap)
+                    backgroundimage = My.Resources.IL_UI_340_23
                 Case Else
-                    backgroundimage = Image.FromHbitmap(My.Resources.IL_UI_340.GetHbitmap)
+                    backgroundimage = My.Resources.IL_UI_340
             End Select
             With C1PdfDocument1
                 .Landscape = True

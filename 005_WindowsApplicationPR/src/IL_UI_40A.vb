@@ -66,7 +66,7 @@ Class IL_UI_40A
 
 
             '設定影印座標
-            Dim img As Image = System.Drawing.Image.FromHbitmap(My.Resources.IL_UI_40A.GetHbitmap)
+            Dim img As Image = My.Resources.IL_UI_40A
             ' The form image must be drawn before any text, or it would paint over the text.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle) '影印
 

@@ -98,7 +98,7 @@ Partial Class IN_UC_1_S
         Dim rect = C1PdfDocument1.PageRectangle
 
         sf = New StringFormat()
-        Dim img = Image.FromHbitmap(My.Resources.IN_UC_1_S.GetHbitmap)
+        Dim img = My.Resources.IN_UC_1_S
         Try
             ' The form image is drawn first so the text lands on top of it.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

@@ -38,8 +38,8 @@ Partial Class IN_UC_5A
         Dim img1 As System.Drawing.Image
         Dim img2 As System.Drawing.Image
         Try
-            img1 = Image.FromHbitmap(My.Resources.IN_UC_5A.GetHbitmap)
-            img2 = Image.FromHbitmap(My.Resources.IN_UC_5B.GetHbitmap)
+            img1 = My.Resources.IN_UC_5A
+            img2 = My.Resources.IN_UC_5B
             ' The first page uses the IN_UC_5A image and continuation pages use IN_UC_5B, each
             ' stretched over the full page rectangle.
             C1PdfDocument1.DrawImage(img1, C1PdfDocument1.PageRectangle)

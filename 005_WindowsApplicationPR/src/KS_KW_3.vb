@@ -175,7 +175,7 @@ Class KS_KW_3
         Dim sFormat As StringFormat = New StringFormat()
         Dim imageActivity As Image = Nothing
         Try
-            imageActivity = System.Drawing.Image.FromHbitmap(My.Resources.KS_kw3_p1.GetHbitmap)
+            imageActivity = My.Resources.KS_kw3_p1
             If Me.C1PictureBox1.Location.Y < 0 Then
                 Me.TabControl1.TabPages(0).AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
@@ -258,7 +258,7 @@ Class KS_KW_3
 
             Me.C1PdfDocument1.NewPage()
 
-            imageActivity = System.Drawing.Image.FromHbitmap(My.Resources.KS_kw3_p2.GetHbitmap)
+            imageActivity = My.Resources.KS_kw3_p2
 
             If Me.C1PictureBox2.Location.Y < 0 Then
                 ' Scrolling Panel2 moves every child up by the same amount, so the picture box's

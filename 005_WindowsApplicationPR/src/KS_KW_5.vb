@@ -115,7 +115,7 @@ Partial Friend Class KS_KW_5
 
         Try
             'Page 1
-            NewPage = Image.FromHbitmap(My.Resources.KS_kw5_p1.GetHbitmap)
+            NewPage = My.Resources.KS_kw5_p1
             ' A negative Y means the page is scrolled, and scrolling shifts every control's
             ' Location. Scrolling back to the top makes the positions match the form image again.
             If C1PictureBox1.Location.Y < 0 Then
@@ -189,7 +189,7 @@ Partial Friend Class KS_KW_5
 
             'Page 2
             C1PdfDocument1.NewPage()
-            NewPage = Image.FromHbitmap(My.Resources.KS_kw5_p2.GetHbitmap)
+            NewPage = My.Resources.KS_kw5_p2
             If C1PictureBox2.Location.Y < 0 Then
                 Y0 = -1 * C1PictureBox2.Location.Y
             End If

@@ -163,7 +163,7 @@ Friend Class KS_K_CNS_100
 
             ' Overlay printing skips the form image so only the values land on a preprinted form.
             If blnPrintOverlay = False Then
-                ImageVersion2 = System.Drawing.Image.FromHbitmap(My.Resources.KS_kcns100.GetHbitmap)
+                ImageVersion2 = My.Resources.KS_kcns100
                 C1PdfDocument1.DrawImage(ImageVersion2, C1PdfDocument1.PageRectangle)
             End If
 
@@ -340,7 +340,7 @@ Friend Class KS_K_CNS_100
 
                 If blnPrintOverlay = False Then
                     ' This bitmap is kept in ImageVersion2 so continuation pages reuse it.
-                    ImageVersion2 = System.Drawing.Image.FromHbitmap(My.Resources.KS_kcns101.GetHbitmap)
+                    ImageVersion2 = My.Resources.KS_kcns101
                     C1PdfDocument1.DrawImage(ImageVersion2, C1PdfDocument1.PageRectangle)
                 End If
 

@@ -127,7 +127,7 @@ Partial Class KY_42A801_18
         Dim sf As New StringFormat
         Dim img As System.Drawing.Image = Nothing
         Try
-            img = Image.FromHbitmap(My.Resources.KY_42A801_p1.GetHbitmap())
+            img = My.Resources.KY_42A801_p1
             ' IMAGE HERE
             With C1PictureBox1.Bounds
                 With .Location
@@ -202,7 +202,7 @@ Partial Class KY_42A801_18
             ' Everything after this goes on page 2, so alignment and rectangle are set again
             ' below.
             C1PdfDocument1.NewPage()
-            img = Image.FromHbitmap(My.Resources.KY_42A801_p2.GetHbitmap())
+            img = My.Resources.KY_42A801_p2
 
             With C1PictureBox2.Bounds
                 With .Location

@@ -68,7 +68,7 @@ Friend Class KY_42A806
         SL = 0.7
         Dim p As RectangleF = Me.C1PdfDocument1.PageRectangle
         Dim drawFormat As New StringFormat
-        _myImage = Drawing.Image.FromHbitmap(My.Resources.KY_42A806_17.GetHbitmap)
+        _myImage = My.Resources.KY_42A806_17
 
         Try
             C1PdfDocument1.DrawImage(_myImage, Me.C1PdfDocument1.PageRectangle)

@@ -79,7 +79,7 @@ Friend Class KY_42A806_18
 
         Dim sf As StringFormat = New StringFormat()
 
-        Dim image As Image = Image.FromHbitmap(My.Resources.KY_42A806_18.GetHbitmap())
+        Dim image As Image = My.Resources.KY_42A806_18
 
         Try
             ' Draw image scaled to fit the page

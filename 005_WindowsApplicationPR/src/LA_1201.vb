@@ -100,7 +100,7 @@ Friend Class LA_1201
 
         Try
             Dim imgHeader As Image
-            imgHeader = Drawing.Image.FromHbitmap(My.Resources.LA_1201_1QTR.GetHbitmap())
+            imgHeader = My.Resources.LA_1201_1QTR
             ' The form image fills the whole page, so every scaled position is relative to it.
             C1PdfDocument1.DrawImage(imgHeader, C1PdfDocument1.PageRectangle)
 

@@ -80,7 +80,7 @@ Partial Friend Class LA_L1
 
         Dim VI_image As System.Drawing.Image
 
-        VI_image = System.Drawing.Image.FromHbitmap(My.Resources.LA_L1.GetHbitmap)
+        VI_image = My.Resources.LA_L1
 
         Try
             ' The form image goes first so every string below is drawn on top of it.

@@ -83,7 +83,7 @@ Friend Class MA_M_3
         Dim myPdfRect As RectangleF = C1PdfDocument1.PageRectangle
         Dim myPdfStrFormat As New StringFormat
         Dim imgPDF As Image
-        imgPDF = Image.FromHbitmap(My.Resources.MA_M_3.GetHbitmap())
+        imgPDF = My.Resources.MA_M_3
         Try
             ' The form image fills the page first so the text drawn afterwards sits on top of it.
             C1PdfDocument1.DrawImage(imgPDF, C1PdfDocument1.PageRectangle)

@@ -108,7 +108,7 @@ Friend Class MA_M_3M
 
         Dim sf As New StringFormat
 
-        Dim img As Image = Image.FromHbitmap(My.Resources.MA_M_3M.GetHbitmap())
+        Dim img As Image = My.Resources.MA_M_3M
         Try
             Me.C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             Me.C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

@@ -83,7 +83,7 @@ Friend Class MA_M_941
         ' Emptying the document stops a second Print click from drawing onto the previous output.
         C1PdfDocument1.Clear()
 
-        myimage = Image.FromHbitmap(My.Resources.MA_M_941.GetHbitmap)
+        myimage = My.Resources.MA_M_941
 
         Try
             C1PdfDocument1.DrawImage(myimage, C1PdfDocument1.PageRectangle)

@@ -76,7 +76,7 @@ Friend Class MA_M_942
         Dim currentX As Single = 0.725, currentY As Single = 0.7
         Dim slideSize As RectangleF = C1PdfDocument1.PageRectangle
         Dim strFormat As New StringFormat
-        Dim img As Image = Image.FromHbitmap(My.Resources.MA_M_942.GetHbitmap())
+        Dim img As Image = My.Resources.MA_M_942
         Try
             ' The form image goes down first so the text lands on top of it.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

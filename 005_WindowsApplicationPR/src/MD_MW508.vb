@@ -23,15 +23,15 @@ Friend Class MD_MW508
         ' Years other than 2021 to 2025 keep the 2021 image set in the designer.
         Select Case g_Year
             Case 2025
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.MW508_25.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.MW508_25
             Case 2024
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.MW508_24.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.MW508_24
             Case 2023
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.MW508_23.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.MW508_23
             Case 2022
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.MW508_22.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.MW508_22
             Case 2021
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.MW508_21.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.MW508_21
         End Select
         Call RetrieveInfomation()
     End Sub
@@ -157,15 +157,15 @@ Friend Class MD_MW508
         myImage1 = Nothing
         Select Case g_Year
             Case 2025
-                myImage1 = Image.FromHbitmap(My.Resources.MW508_25.GetHbitmap)
+                myImage1 = My.Resources.MW508_25
             Case 2024
-                myImage1 = Image.FromHbitmap(My.Resources.MW508_24.GetHbitmap)
+                myImage1 = My.Resources.MW508_24
             Case 2023
-                myImage1 = Image.FromHbitmap(My.Resources.MW508_23.GetHbitmap)
+                myImage1 = My.Resources.MW508_23
             Case 2022
-                myImage1 = Image.FromHbitmap(My.Resources.MW508_22.GetHbitmap)
+                myImage1 = My.Resources.MW508_22
             Case 2021
-                myImage1 = Image.FromHbitmap(My.Resources.MW508_21.GetHbitmap)
+                myImage1 = My.Resources.MW508_21
         End Select
 
         Try

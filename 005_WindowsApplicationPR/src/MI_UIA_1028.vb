@@ -165,7 +165,7 @@ Partial Class MI_UIA_1028
                 Panel1.AutoScrollPosition = New Drawing.Point(0, 0)
             End If
 
-            Dim Image_MI_UIA_1028_p1 As System.Drawing.Image = System.Drawing.Image.FromHbitmap(My.Resources.MI_1028_p1.GetHbitmap)
+            Dim Image_MI_UIA_1028_p1 As System.Drawing.Image = My.Resources.MI_1028_p1
             ' The scan is stretched over the whole page, which is why control positions only need
             ' scaling.
             C1PdfDocument1.DrawImage(Image_MI_UIA_1028_p1, C1PdfDocument1.PageRectangle)
@@ -302,7 +302,7 @@ Partial Class MI_UIA_1028
                 Panel2.AutoScrollPosition = New Drawing.Point(0, 0)
             End If
 
-            Dim Image_MI_UIA_1028_p2 As System.Drawing.Image = System.Drawing.Image.FromHbitmap(My.Resources.MI_1028_p2.GetHbitmap)
+            Dim Image_MI_UIA_1028_p2 As System.Drawing.Image = My.Resources.MI_1028_p2
             C1PdfDocument1.DrawImage(Image_MI_UIA_1028_p2, C1PdfDocument1.PageRectangle)
 
             sFormat.LineAlignment = StringAlignment.Center

@@ -162,7 +162,7 @@ Friend Class MODES
         Dim PgeStr As New StringFormat
 
         Try
-            MyImage = System.Drawing.Image.FromHbitmap(My.Resources.MODES_4.GetHbitmap)
+            MyImage = My.Resources.MODES_4
             i = 0
             ' Total page count is one IT-941 page plus one page per 21 rows of C1FlexGrid2. 42
             ' rows give 42/21+1 = 3, and 43 rows give Int(43/21)+2 = 4. It stays 0 when
@@ -335,7 +335,7 @@ Friend Class MODES
                 lngLCT = 0.725
                 lngT = 0.71
                 ' This image is reused for every continuation page.
-                MyImage = System.Drawing.Image.FromHbitmap(My.Resources.MODES_10B.GetHbitmap)
+                MyImage = My.Resources.MODES_10B
                 C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)
                 PgeStr.LineAlignment = StringAlignment.Center
                 PgeStr.Alignment = StringAlignment.Near

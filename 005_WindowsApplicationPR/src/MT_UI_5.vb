@@ -206,7 +206,7 @@ Friend Class MT_UI_5
             End If
 
             'Phan Dau
-            myimage = System.Drawing.Image.FromHbitmap(My.Resources.MT_UI_5.GetHbitmap)
+            myimage = My.Resources.MT_UI_5
             ' The form image fills the whole page first, and all text drawn afterwards lands on
             ' top of it.
             C1PdfDocument1.DrawImage(myimage, C1PdfDocument1.PageRectangle)
@@ -370,7 +370,7 @@ Friend Class MT_UI_5
                 C1PdfDocument1.NewPage()
 
                 'Phan Dau
-                myimage1 = System.Drawing.Image.FromHbitmap(My.Resources.MT_UI_5A.GetHbitmap)
+                myimage1 = My.Resources.MT_UI_5A
                 C1PdfDocument1.DrawImage(myimage1, C1PdfDocument1.PageRectangle)
 
                 sf.LineAlignment = System.Drawing.StringAlignment.Center

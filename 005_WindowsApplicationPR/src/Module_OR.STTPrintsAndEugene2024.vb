@@ -44,9 +44,9 @@ Partial Module Module_OR
             ' Years 2020 and later use the newer scan. 2019 and earlier use the older one, and
             ' both share the same field coordinates below.
             If Utility.g_Year > 2019 Then
-                bm = Image.FromHbitmap(My.Resources.Resources.OR_STT_1_20.GetHbitmap)
+                bm = My.Resources.Resources.OR_STT_1_20
             Else
-                bm = Image.FromHbitmap(My.Resources.Resources._19_OR_STT_1.GetHbitmap)
+                bm = My.Resources.Resources._19_OR_STT_1
             End If
 
             ' The scan must be drawn before any text so the text lands on top of it. Stretching it
@@ -215,7 +215,7 @@ Partial Module Module_OR
 
         Try
             ' This form has a single scan regardless of Utility.g_Year.
-            bm = Image.FromHbitmap(My.Resources.Resources.OR_STT_2_20.GetHbitmap)
+            bm = My.Resources.Resources.OR_STT_2_20
 
             doc.DrawImage(bm, doc.PageRectangle)
 
@@ -353,7 +353,7 @@ Partial Module Module_OR
 
         Try
             ' This form has a single scan regardless of Utility.g_Year.
-            bm = Image.FromHbitmap(My.Resources.Resources.OR_STT_A.GetHbitmap)
+            bm = My.Resources.Resources.OR_STT_A
 
             doc.DrawImage(bm, doc.PageRectangle)
 

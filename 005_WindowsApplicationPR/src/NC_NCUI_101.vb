@@ -159,7 +159,7 @@ Class NC_NCUI_101
         Try
 
             'draw the image on the first page
-            Dim tmpImage As Image = System.Drawing.Image.FromHbitmap(My.Resources.ncui101.GetHbitmap)
+            Dim tmpImage As Image = My.Resources.ncui101
             ' The background goes down first so the strings drawn after it land on top.
             C1PdfDocument1.DrawImage(tmpImage, C1PdfDocument1.PageRectangle)
             sf.LineAlignment = StringAlignment.Center
@@ -298,7 +298,7 @@ Class NC_NCUI_101
                 Page = 2
                 TabControl1.SelectedIndex = 1
                 C1PdfDocument1.NewPage()
-                Dim tmpImage2 As Image = System.Drawing.Image.FromHbitmap(My.Resources.ncui101b.GetHbitmap)
+                Dim tmpImage2 As Image = My.Resources.ncui101b
                 C1PdfDocument1.DrawImage(tmpImage2, C1PdfDocument1.PageRectangle)
                 sf.LineAlignment = StringAlignment.Center
                 sf.Alignment = StringAlignment.Near

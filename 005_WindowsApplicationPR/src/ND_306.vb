@@ -88,7 +88,7 @@ Friend Class ND_306
             If C1PictureBox1.Bounds.Location.Y < 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim objImage As Bitmap = System.Drawing.Image.FromHbitmap(My.Resources.Resources.ND_306.GetHbitmap)
+            Dim objImage As Bitmap = My.Resources.Resources.ND_306
             C1PdfDocument1.DrawImage(objImage, C1PdfDocument1.PageRectangle)
             stFormat.LineAlignment = StringAlignment.Center
             stFormat.Alignment = StringAlignment.Near

@@ -116,7 +116,7 @@ Friend Class NE_941N
             If C1PictureBox1.Bounds.Location.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
             Dim imgTmp As Image
-            imgTmp = Image.FromHbitmap(My.Resources.NE_941N.GetHbitmap)
+            imgTmp = My.Resources.NE_941N
             ' The scanned form fills the whole page, and the text below is drawn over it.
             C1PdfDocument1.DrawImage(imgTmp, C1PdfDocument1.PageRectangle)
 

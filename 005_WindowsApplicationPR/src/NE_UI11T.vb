@@ -140,7 +140,7 @@ Friend Class NE_UI11T
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim bmp As Image = Bitmap.FromHbitmap(My.Resources.NE_UI11T.GetHbitmap)
+            Dim bmp As Image = My.Resources.NE_UI11T
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 
             ' Each value is centered vertically in a 25-high box that starts at the scaled top of

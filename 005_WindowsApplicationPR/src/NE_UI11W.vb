@@ -106,7 +106,7 @@ Class NE_UI11W
             End If
 
             '================== Draw background ============================
-            Dim pic As Image = Image.FromHbitmap(My.Resources.NE_UI11W.GetHbitmap())
+            Dim pic As Image = My.Resources.NE_UI11W
             C1PdfDocument1.DrawImage(pic, C1PdfDocument1.PageRectangle)
 
             fmt.LineAlignment = StringAlignment.Center

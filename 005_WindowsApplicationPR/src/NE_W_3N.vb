@@ -92,7 +92,7 @@ Friend Class NE_W_3N
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Form = Image.FromHbitmap(My.Resources.Resources.NE_W_3N.GetHbitmap())
+            Form = My.Resources.Resources.NE_W_3N
             C1PdfDocument1.DrawImage(Form, C1PdfDocument1.PageRectangle)
 
             strFormat.LineAlignment = StringAlignment.Center

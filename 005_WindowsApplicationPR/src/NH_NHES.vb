@@ -158,7 +158,7 @@ Partial Class NH_NHES
                 Me.SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            image1 = Image.FromHbitmap(My.Resources.NH_NHES_p1.GetHbitmap)
+            image1 = My.Resources.NH_NHES_p1
             C1PdfDocument1.DrawImage(image1, C1PdfDocument1.PageRectangle)
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
@@ -276,7 +276,7 @@ Partial Class NH_NHES
 
                 Dim image2 As Image
                 ' This image is reused for every continuation page.
-                image2 = Image.FromHbitmap(My.Resources.NH_NHES_p2.GetHbitmap)
+                image2 = My.Resources.NH_NHES_p2
                 C1PdfDocument1.DrawImage(image2, C1PdfDocument1.PageRectangle)
                 sf.LineAlignment = StringAlignment.Center
                 sf.Alignment = StringAlignment.Near

@@ -63,7 +63,7 @@ Friend Class NJ_W_3M
         Dim strfmt As New StringFormat()
         Try
             Dim img As Image
-            img = Image.FromHbitmap(My.Resources.NJ_W_3M.GetHbitmap)
+            img = My.Resources.NJ_W_3M
             ' The form image is drawn first so the values written after it appear on top.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 

@@ -168,7 +168,7 @@ Class NV_NUCS_4073
         Dim _strFormat As New StringFormat
         Try
             ' One bitmap is drawn full-page here and again on every new page.
-            Dim _imgBmp As Image = Image.FromHbitmap(My.Resources.NV_nucs_4073.GetHbitmap)
+            Dim _imgBmp As Image = My.Resources.NV_nucs_4073
             C1PdfDocument1.DrawImage(_imgBmp, C1PdfDocument1.PageRectangle)
             _strFormat.LineAlignment = StringAlignment.Center
             _strFormat.Alignment = StringAlignment.Near

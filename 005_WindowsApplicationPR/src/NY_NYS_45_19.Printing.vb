@@ -47,7 +47,7 @@ Partial Class NY_NYS_45_19
         Try
             C1PictureBox1.Focus()
 
-            Dim img1 As System.Drawing.Image = Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_1_19.GetHbitmap)
+            Dim img1 As System.Drawing.Image = My.Resources.NY_NYS_45_1_19
             ' The scanned page is drawn first so every later string renders on top of it.
             C1PdfDocument1.DrawImage(img1, C1PdfDocument1.PageRectangle)
 
@@ -322,7 +322,7 @@ Partial Class NY_NYS_45_19
             '
             C1PdfDocument1.NewPage()
             ' The background image must follow NewPage, or it would land on page one.
-            Dim img2 As System.Drawing.Image = Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_2_19.GetHbitmap)
+            Dim img2 As System.Drawing.Image = My.Resources.NY_NYS_45_2_19
             C1PdfDocument1.DrawImage(img2, C1PdfDocument1.PageRectangle)
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near

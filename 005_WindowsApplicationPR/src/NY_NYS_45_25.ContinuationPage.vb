@@ -46,9 +46,9 @@ Partial Class NY_NYS_45_25
             Dim _Year = Val(Utility.g_Year)
             If _Year = 2026 Then
 
-                cover = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_3_26.GetHbitmap())
+                cover = My.Resources.NY_NYS_45_3_26
             Else
-                cover = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_3_25.GetHbitmap())
+                cover = My.Resources.NY_NYS_45_3_25
             End If
 
             ' The image is drawn first so that all text that follows lands on top of it.

@@ -64,7 +64,7 @@ Partial Friend Class NY_NYS_45_25
             Else
                 imageFile = My.Resources.NY_NYS_45_2_25
             End If
-            imageToDraw = Image.FromHbitmap(imageFile.GetHbitmap())
+            imageToDraw = imageFile
 
             C1PdfDocument1.DrawImage(imageToDraw, C1PdfDocument1.PageRectangle)
             sf.LineAlignment = StringAlignment.Center

@@ -194,9 +194,9 @@ Partial Friend Class NY_NYS_45_25
             ' 2026 uses its own form image. Every other year uses the 2025 image.
             Select Case Val(Utility.g_Year)
                 Case 2026
-                    _img = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_1_26.GetHbitmap)
+                    _img = My.Resources.NY_NYS_45_1_26
                 Case Else
-                    _img = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_1_25.GetHbitmap)
+                    _img = My.Resources.NY_NYS_45_1_25
             End Select
 
 

@@ -66,13 +66,13 @@ Partial Class NY_NYS_45_25
         Select Case g_Year
             Case 2026
                 ' Each picture box holds one form page, boxes 1 to 3 matching pages 1 to 3.
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_1_26.GetHbitmap)
-                Me.C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_2_26.GetHbitmap)
-                Me.C1PictureBox3.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_3_26.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.NY_NYS_45_1_26
+                Me.C1PictureBox2.BackgroundImage = My.Resources.NY_NYS_45_2_26
+                Me.C1PictureBox3.BackgroundImage = My.Resources.NY_NYS_45_3_26
             Case Else
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_1_25.GetHbitmap)
-                Me.C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_2_25.GetHbitmap)
-                Me.C1PictureBox3.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.NY_NYS_45_3_25.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources.NY_NYS_45_1_25
+                Me.C1PictureBox2.BackgroundImage = My.Resources.NY_NYS_45_2_25
+                Me.C1PictureBox3.BackgroundImage = My.Resources.NY_NYS_45_3_25
         End Select
         ' Runs only after all three page images are set, whichever year was chosen.
         RetrieveInfomation()

@@ -59,7 +59,7 @@ Friend Class NY_NYS_45_ATT_19
 
             ' The same bitmap is reused as the full-page background on every page added in the
             ' loop.
-            Dim Bmp As Image = Image.FromHbitmap(My.Resources.NY_NYS_45_ATT_19.GetHbitmap)
+            Dim Bmp As Image = My.Resources.NY_NYS_45_ATT_19
             Me.C1PdfDocument1.DrawImage(Bmp, C1PdfDocument1.PageRectangle)
 
             f.LineAlignment = StringAlignment.Center

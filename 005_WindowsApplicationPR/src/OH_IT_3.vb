@@ -60,7 +60,7 @@ Friend Class OH_IT_3
             With C1PdfDocument1
                 ' The form image is stretched over the whole page and drawn first, so the values
                 ' print on top of it.
-                Dim imageDataBlackAndWhite As System.Drawing.Image = System.Drawing.Image.FromHbitmap(My.Resources.OH_IT_3.GetHbitmap())
+                Dim imageDataBlackAndWhite As System.Drawing.Image = My.Resources.OH_IT_3
                 .DrawImage(imageDataBlackAndWhite, C1PdfDocument1.PageRectangle)
                 sf.LineAlignment = StringAlignment.Center
                 sf.Alignment = StringAlignment.Near

@@ -114,7 +114,7 @@ Friend Class OK_WTH10001
             If C1PictureBox1.Bounds.Location.Y < 0 Then _
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             ' draw bitmap object of the form into the file
-            Dim Img As Image = Image.FromHbitmap((My.Resources.OK_WTH10001).GetHbitmap())
+            Dim Img As Image = My.Resources.OK_WTH10001
             ' The scanned form is stretched over the whole page, so the scale factors only line up
             ' with this full-page placement.
             C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)

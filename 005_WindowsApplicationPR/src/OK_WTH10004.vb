@@ -61,7 +61,7 @@ Partial Class OK_WTH10004
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
             ' The form image is drawn first so that the text drawn afterwards lands on top of it.
-            C1PdfDocument1.DrawImage(System.Drawing.Image.FromHbitmap(My.Resources.OK_WTH10004.GetHbitmap), C1PdfDocument1.PageRectangle)
+            C1PdfDocument1.DrawImage(My.Resources.OK_WTH10004, C1PdfDocument1.PageRectangle)
 
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near

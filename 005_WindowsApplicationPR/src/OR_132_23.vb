@@ -105,7 +105,7 @@ Partial Friend Class OR_132_23
             End If
 
             ' Draw Image top form 1
-            Pic = Bitmap.FromHbitmap(My.Resources.OR_Form_132_p1_23.GetHbitmap)
+            Pic = My.Resources.OR_Form_132_p1_23
             ' The form image is drawn first so the text drawn afterwards lies on top of it.
             C1PdfDocument1.DrawImage(Pic, C1PdfDocument1.PageRectangle)
 
@@ -154,7 +154,7 @@ Partial Friend Class OR_132_23
                     'call New page
                     If (page = 1 And pageLimit = 6) Or (page > 1 And pageLimit = 8) Then
                         C1PdfDocument1.NewPage()
-                        Pic = Bitmap.FromHbitmap(My.Resources.OR_Form_132_p2_23.GetHbitmap)
+                        Pic = My.Resources.OR_Form_132_p2_23
                         C1PdfDocument1.DrawImage(Pic, C1PdfDocument1.PageRectangle)
                         ' to track when new page is called out
                         page = page + 1
@@ -295,7 +295,7 @@ Partial Friend Class OR_132_23
             If page = 1 Then
                 'call New page
                 C1PdfDocument1.NewPage()
-                Pic = Bitmap.FromHbitmap(My.Resources.OR_Form_132_p2_23.GetHbitmap)
+                Pic = My.Resources.OR_Form_132_p2_23
                 C1PdfDocument1.DrawImage(Pic, C1PdfDocument1.PageRectangle)
 
                 ' to track when new page is called out

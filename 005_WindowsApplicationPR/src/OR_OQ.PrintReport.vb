@@ -48,7 +48,7 @@ Partial Friend Class OR_OQ
 
         ' load logo image
         Dim Logo As System.Drawing.Image = _
-            System.Drawing.Image.FromHbitmap(My.Resources.OR_Form_OQ1.GetHbitmap())
+            My.Resources.OR_Form_OQ1
         Try
             ' Child locations inside a scrolled panel shift with the scroll offset. Scrolling back
             ' to the top keeps the box positions in line with the image.

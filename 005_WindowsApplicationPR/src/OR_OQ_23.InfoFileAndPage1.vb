@@ -142,7 +142,7 @@ Partial Class OR_OQ_23
             ' to the origin before any Location is read. Otherwise every drawn field would be
             ' shifted by the scroll offset.
             If Me.C1PictureBox1.Bounds.Location.Y < 0 Then Me.Panel1.AutoScrollPosition = New Point(0, 0)
-            img1 = System.Drawing.Image.FromHbitmap(My.Resources.OR_Form_p1_23.GetHbitmap)
+            img1 = My.Resources.OR_Form_p1_23
 
             ' The scanned form fills the whole page and is drawn first, so every string drawn
             ' after it sits on top.

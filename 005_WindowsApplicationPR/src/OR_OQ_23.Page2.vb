@@ -65,7 +65,7 @@ Partial Friend Class OR_OQ_23
 
             Dim imgLogo As Image = Nothing
 
-            imgLogo = Image.FromHbitmap(My.Resources.OR_Form_p2_23.GetHbitmap)
+            imgLogo = My.Resources.OR_Form_p2_23
 
             C1PdfDocument1.NewPage()
             ' Scrolling the panel shifts the Location of the controls inside it. Resetting to the

@@ -17,9 +17,9 @@ Partial Class OR_STT_1_20
 
         Select Case g_Year
             Case 2021
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.OR_STT_1_21.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.OR_STT_1_21
             Case 2020
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.OR_STT_1_20.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.OR_STT_1_20
         End Select
 
         RetrieveInfomation()
@@ -123,9 +123,9 @@ Partial Class OR_STT_1_20
             ' Nothing.
             Select Case g_Year
                 Case 2021
-                    image = System.Drawing.Image.FromHbitmap(My.Resources.OR_STT_1_21.GetHbitmap())
+                    image = My.Resources.OR_STT_1_21
                 Case 2020
-                    image = System.Drawing.Image.FromHbitmap(My.Resources.OR_STT_1_20.GetHbitmap())
+                    image = My.Resources.OR_STT_1_20
             End Select
 
             ' The form image is drawn first so that all later text lands on top of it.

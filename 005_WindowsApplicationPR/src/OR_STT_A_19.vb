@@ -78,7 +78,7 @@ Friend Class OR_STT_A_19
         Dim img As Image = Nothing
         Try
             '이미지 불러오기
-            img = Image.FromHbitmap(My.Resources.OR_STT_A.GetHbitmap())
+            img = My.Resources.OR_STT_A
             ' The form image is drawn first and stretched to the whole page, so every field drawn
             ' later lands on top of it. The offsets below are positions on that page.
             Me.C1PdfDocument1.DrawImage(img, Me.C1PdfDocument1.PageRectangle)

@@ -45,7 +45,7 @@ Friend Class OR_STT_V_19
         Dim format As New StringFormat()
         ImageBrush = Nothing
         Try
-            ImageBrush = Drawing.Image.FromHbitmap(My.Resources.OR_STT_v_19.GetHbitmap())
+            ImageBrush = My.Resources.OR_STT_v_19
             ' The form image goes down first so the entries are drawn over it.
             C1PdfDocument1.DrawImage(ImageBrush, C1PdfDocument1.PageRectangle)
             format.LineAlignment = StringAlignment.Center

@@ -51,9 +51,9 @@ Partial Class PR_1096_20
         Select Case g_Year
             Case 2022
                 ' Years other than 2021 and 2022 keep the designer's background image.
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1096_22.GetHbitmap())
+                Me.C1PictureBox1.BackgroundImage = My.Resources.f1096_22
             Case 2021
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1096_21.GetHbitmap())
+                Me.C1PictureBox1.BackgroundImage = My.Resources.f1096_21
         End Select
 
         Dim MyRegInformation As New Hashtable
@@ -240,11 +240,11 @@ Partial Class PR_1096_20
         ' DrawImage.
         Select Case g_Year
             Case 2022
-                bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1096_r_22.GetHbitmap())
+                bmp = My.Resources.f1096_r_22
             Case 2021
-                bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1096_r_21.GetHbitmap())
+                bmp = My.Resources.f1096_r_21
             Case 2020
-                bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1096_r_20.GetHbitmap())
+                bmp = My.Resources.f1096_r_20
         End Select
 
 

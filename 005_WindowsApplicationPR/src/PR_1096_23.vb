@@ -73,11 +73,11 @@ Friend Class PR_1096_23
         ' the designer.
         Select Case g_Year - 2023
             Case 2
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_25.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_25
             Case 1
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_24.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_24
             Case 0
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_23.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_23
         End Select
 
         ' Company information
@@ -250,11 +250,11 @@ Friend Class PR_1096_23
         ' Nothing.
         Select Case g_Year - 2023
             Case 2
-                imgFirstPage = Image.FromHbitmap(My.Resources.f1096_r_25.GetHbitmap)
+                imgFirstPage = My.Resources.f1096_r_25
             Case 1
-                imgFirstPage = Image.FromHbitmap(My.Resources.f1096_r_24.GetHbitmap)
+                imgFirstPage = My.Resources.f1096_r_24
             Case 0
-                imgFirstPage = Image.FromHbitmap(My.Resources.f1096_r_23.GetHbitmap)
+                imgFirstPage = My.Resources.f1096_r_23
         End Select
 
         ' The offsets stay 0 here, because the positions match the form image drawn over the full

@@ -65,7 +65,7 @@ Friend Class PR_1096_26
         ' For other years the designer image stays.
         Select Case g_Year
             Case 2026
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1096_26.GetHbitmap())
+                Me.C1PictureBox1.BackgroundImage = My.Resources.f1096_26
         End Select
 
         'Read the company information from database.

@@ -171,25 +171,25 @@ Class PR_1099_NEC_21
         Me.VisualStyle = g_ProgramVisualStyle
         Select Case g_Year
             Case 2025, 2026
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_25.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_25
                 TextBox1.Visible = True
                 txtField3.Visible = True
                 TextBox1.Text = g_Year
             Case 2024
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_24.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_24
                 TextBox1.Visible = True
                 TextBox1.Text = g_Year
             Case 2023
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_23.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_23
                 TextBox1.Visible = True
                 ' 2022 and 2023 show the year's last two digits, so 2023 gives "23".
                 TextBox1.Text = Mid(g_Year, 3)
             Case 2022
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_22.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_22
                 TextBox1.Visible = True
                 TextBox1.Text = Mid(g_Year, 3)
             Case 2021
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_21.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_21
         End Select
 
         ' The box list must match the form image chosen above. Years outside 2021–2026 keep the

@@ -30,15 +30,15 @@ Partial Class PR_1099_Print
             Select Case Utility.g_Year
                 Case 2025
                     ' Only 2021 to 2025 have a form image; any other year leaves img as Nothing.
-                    img = Image.FromHbitmap(My.Resources.f1099nec_b_25.GetHbitmap())
+                    img = My.Resources.f1099nec_b_25
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources.f1099nec_b_24.GetHbitmap())
+                    img = My.Resources.f1099nec_b_24
                 Case 2023
-                    img = Image.FromHbitmap(My.Resources.f1099nec_b_23.GetHbitmap())
+                    img = My.Resources.f1099nec_b_23
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099nec_b_22.GetHbitmap())
+                    img = My.Resources.f1099nec_b_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099nec_b_21.GetHbitmap())
+                    img = My.Resources.f1099nec_b_21
             End Select
             ' The background is drawn here for the first page only; later pages redraw it when the
             ' page breaks inside the loop.
@@ -49,9 +49,9 @@ Partial Class PR_1099_Print
                 Case (2024),(2023),(2025)
                     img = Nothing
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099nec_c_22.GetHbitmap())
+                    img = My.Resources.f1099nec_c_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099nec_c_21.GetHbitmap())
+                    img = My.Resources.f1099nec_c_21
             End Select
 
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
@@ -60,30 +60,30 @@ Partial Class PR_1099_Print
         ElseIf Utility.g_SelectedForm = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(408624) Then
             Select Case Utility.g_Year
                 Case 2025
-                    img = Image.FromHbitmap(My.Resources.f1099nec_1_25.GetHbitmap())
+                    img = My.Resources.f1099nec_1_25
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources.f1099nec_1_24.GetHbitmap())
+                    img = My.Resources.f1099nec_1_24
                 Case 2023
-                    img = Image.FromHbitmap(My.Resources.f1099nec_1_23.GetHbitmap())
+                    img = My.Resources.f1099nec_1_23
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099nec_1_22.GetHbitmap())
+                    img = My.Resources.f1099nec_1_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099nec_1_21.GetHbitmap())
+                    img = My.Resources.f1099nec_1_21
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             top_space = True
         ElseIf Utility.g_SelectedForm = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(408630) Then
             Select Case Utility.g_Year
                 Case 2025
-                    img = Image.FromHbitmap(My.Resources.f1099nec_2_25.GetHbitmap())
+                    img = My.Resources.f1099nec_2_25
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources.f1099nec_2_24.GetHbitmap())
+                    img = My.Resources.f1099nec_2_24
                 Case 2023
-                    img = Image.FromHbitmap(My.Resources.f1099nec_2_23.GetHbitmap())
+                    img = My.Resources.f1099nec_2_23
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099nec_2_22.GetHbitmap())
+                    img = My.Resources.f1099nec_2_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099nec_2_21.GetHbitmap())
+                    img = My.Resources.f1099nec_2_21
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
         Else

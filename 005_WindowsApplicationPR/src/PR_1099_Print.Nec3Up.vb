@@ -34,15 +34,15 @@ Partial Friend Class PR_1099_Print
         ' Only tax years 2021 through 2025 have a form image here.
         Select Case g_Year
             Case 2025
-                img = Bitmap.FromHbitmap(My.Resources.f1099nec_3_25.GetHbitmap())
+                img = My.Resources.f1099nec_3_25
             Case 2024
-                img = Bitmap.FromHbitmap(My.Resources.f1099nec_3_24.GetHbitmap())
+                img = My.Resources.f1099nec_3_24
             Case 2023
-                img = Bitmap.FromHbitmap(My.Resources.f1099nec_3_23.GetHbitmap())
+                img = My.Resources.f1099nec_3_23
             Case 2022
-                img = Bitmap.FromHbitmap(My.Resources.f1099nec_3_22.GetHbitmap())
+                img = My.Resources.f1099nec_3_22
             Case 2021
-                img = Bitmap.FromHbitmap(My.Resources.f1099nec_3_21.GetHbitmap())
+                img = My.Resources.f1099nec_3_21
         End Select
 
         ' This background serves the first record. Later records redraw it after NewPage.

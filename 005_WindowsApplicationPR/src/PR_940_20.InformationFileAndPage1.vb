@@ -347,9 +347,9 @@ Partial Class PR_940_20
             ' adding a year needs a new resource and a new Case here.
             Select Case Val(g_Year)
                 Case 2022
-                    myimg = Image.FromHbitmap(My.Resources._22_f940_1.GetHbitmap())
+                    myimg = My.Resources._22_f940_1
                 Case 2021
-                    myimg = Image.FromHbitmap(My.Resources._21_f940_1.GetHbitmap())
+                    myimg = My.Resources._21_f940_1
             End Select
 
             Dim myBounds As Rectangle = C1PictureBox1.Bounds

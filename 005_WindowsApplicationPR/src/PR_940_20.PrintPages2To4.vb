@@ -77,9 +77,9 @@ Partial Class PR_940_20
             ' own Case in each page.
             Select Case Val(g_Year)
                 Case 2022
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f940_2.GetHbitmap)
+                    myImage = My.Resources._22_f940_2
                 Case 2021
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources._21_f940_2.GetHbitmap)
+                    myImage = My.Resources._21_f940_2
             End Select
 
             ' This only scrolls the on-screen panel back to the top. None of the PDF coordinates
@@ -260,9 +260,9 @@ Partial Class PR_940_20
 
             Select Case Val(g_Year)
                 Case 2022
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f940_sa.GetHbitmap)
+                    myImage = My.Resources._22_f940_sa
                 Case 2021
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources._21_f940_sa.GetHbitmap)
+                    myImage = My.Resources._21_f940_sa
             End Select
 
             With C1PictureBox3.Bounds.Location
@@ -404,9 +404,9 @@ Partial Class PR_940_20
 
             Select Case Val(g_Year)
                 Case 2022
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f940_v.GetHbitmap)
+                    myImage = My.Resources._22_f940_v
                 Case 2021
-                    myImage = System.Drawing.Image.FromHbitmap(My.Resources._21_f940_v.GetHbitmap)
+                    myImage = My.Resources._21_f940_v
             End Select
 
             With C1PictureBox4.Bounds.Location

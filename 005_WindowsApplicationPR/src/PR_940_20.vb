@@ -48,15 +48,15 @@ Partial Friend Class PR_940_20
         ' Form images exist only for 2021 and 2022; any other year closes the form.
         Select Case g_Year
             Case 2022
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f940_1.GetHbitmap)
-                Me.C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f940_2.GetHbitmap)
-                Me.C1PictureBox3.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f940_sa.GetHbitmap)
-                Me.C1PictureBox4.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f940_v.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._22_f940_1
+                Me.C1PictureBox2.BackgroundImage = My.Resources._22_f940_2
+                Me.C1PictureBox3.BackgroundImage = My.Resources._22_f940_sa
+                Me.C1PictureBox4.BackgroundImage = My.Resources._22_f940_v
             Case 2021
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._21_f940_1.GetHbitmap)
-                Me.C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._21_f940_2.GetHbitmap)
-                Me.C1PictureBox3.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._21_f940_sa.GetHbitmap)
-                Me.C1PictureBox4.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._21_f940_v.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._21_f940_1
+                Me.C1PictureBox2.BackgroundImage = My.Resources._21_f940_2
+                Me.C1PictureBox3.BackgroundImage = My.Resources._21_f940_sa
+                Me.C1PictureBox4.BackgroundImage = My.Resources._21_f940_v
             Case Else
                 Me.Close()
         End Select

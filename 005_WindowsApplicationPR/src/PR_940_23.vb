@@ -70,15 +70,15 @@ Partial Friend Class PR_940_23
         ' Form images exist only for 2023 and 2024. Any other year closes the form.
         Select Case Utility.g_Year
             Case 2023
-                C1PictureBox1.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._23_f940_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._23_f940_2.GetHbitmap())
-                C1PictureBox3.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._23_f940_sa.GetHbitmap())
-                C1PictureBox4.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._23_f940_v.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources._23_f940_1
+                C1PictureBox2.BackgroundImage = My.Resources._23_f940_2
+                C1PictureBox3.BackgroundImage = My.Resources._23_f940_sa
+                C1PictureBox4.BackgroundImage = My.Resources._23_f940_v
             Case 2024
-                C1PictureBox1.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._24_f940_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._24_f940_2.GetHbitmap())
-                C1PictureBox3.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._24_f940_sa.GetHbitmap())
-                C1PictureBox4.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._24_f940_v.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources._24_f940_1
+                C1PictureBox2.BackgroundImage = My.Resources._24_f940_2
+                C1PictureBox3.BackgroundImage = My.Resources._24_f940_sa
+                C1PictureBox4.BackgroundImage = My.Resources._24_f940_v
             Case Else
                 Close()
         End Select

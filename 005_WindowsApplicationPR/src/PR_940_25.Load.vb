@@ -66,10 +66,10 @@ Partial Friend Class PR_940_25
             Case 2025
                 ' Page images exist only for 2025. Any other year closes the form instead of
                 ' showing pages from another year.
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources._25_f940_1.GetHbitmap)
-                Me.C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources._25_f940_2.GetHbitmap)
-                Me.C1PictureBox3.BackgroundImage = Image.FromHbitmap(My.Resources._25_f940_sa.GetHbitmap)
-                Me.C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources._25_f940_v.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._25_f940_1
+                Me.C1PictureBox2.BackgroundImage = My.Resources._25_f940_2
+                Me.C1PictureBox3.BackgroundImage = My.Resources._25_f940_sa
+                Me.C1PictureBox4.BackgroundImage = My.Resources._25_f940_v
             Case Else
                 Me.Close()
         End Select

@@ -59,9 +59,7 @@ Partial Class PR_940_25
                     If My.Computer.FileSystem.FileExists(g_strPayrollImagePath & PayrollApp18) Then
                         image1 = Drawing.Image.FromFile(g_strPayrollImagePath & PayrollApp19)
                     Else
-                        ' The resource bitmap is converted through a GDI handle into a
-                        ' System.Drawing.Image.
-                        image1 = TryCast(System.Drawing.Image.FromHbitmap(My.Resources._25_f940_1.GetHbitmap), Drawing.Image)
+                        image1 = TryCast(My.Resources._25_f940_1, Drawing.Image)
                     End If
             End Select
 
@@ -360,7 +358,7 @@ Partial Class PR_940_25
                     If My.Computer.FileSystem.FileExists(g_strPayrollImagePath & PayrollApp37) Then
                         image2 = Drawing.Image.FromFile(g_strPayrollImagePath & PayrollApp38)
                     Else
-                        image2 = TryCast(System.Drawing.Image.FromHbitmap(My.Resources._25_f940_2.GetHbitmap), Drawing.Image)
+                        image2 = TryCast(My.Resources._25_f940_2, Drawing.Image)
                     End If
             End Select
 

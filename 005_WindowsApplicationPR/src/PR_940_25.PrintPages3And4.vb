@@ -43,7 +43,7 @@ Partial Friend Class PR_940_25
                     If My.Computer.FileSystem.FileExists(g_strPayrollImagePath + "25_f940_sa.jpg") Then
                         img2 = Image.FromFile(g_strPayrollImagePath + "25_f940_sa.jpg")
                     Else
-                        img2 = Image.FromHbitmap(My.Resources._25_f940_sa.GetHbitmap())
+                        img2 = My.Resources._25_f940_sa
                     End If
 
             End Select
@@ -206,7 +206,7 @@ Partial Friend Class PR_940_25
                     If My.Computer.FileSystem.FileExists(g_strPayrollImagePath + "25_f940_v.jpg") Then
                         img2 = Image.FromFile(g_strPayrollImagePath + "25_f940_v.jpg")
                     Else
-                        img2 = Image.FromHbitmap(My.Resources._25_f940_v.GetHbitmap())
+                        img2 = My.Resources._25_f940_v
                     End If
 
             End Select

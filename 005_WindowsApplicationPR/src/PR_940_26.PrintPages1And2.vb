@@ -58,7 +58,7 @@ Partial Class PR_940_26
 
         Try
             Dim objImg As Image = Nothing
-            objImg = Bitmap.FromHbitmap(My.Resources._26_f940_1.GetHbitmap)
+            objImg = My.Resources._26_f940_1
 
             ' 用圖片設定來畫底圖
             Dim Picture_Location As Point = C1PictureBox1.Bounds.Location
@@ -338,7 +338,7 @@ Partial Class PR_940_26
 
         Try
             Dim objImg As Image = Nothing
-            objImg = Bitmap.FromHbitmap(My.Resources._26_f940_2.GetHbitmap)
+            objImg = My.Resources._26_f940_2
 
             ' The new page is added only after the background resource has loaded. If loading
             ' fails, the catch runs and no empty page is appended.

@@ -25,7 +25,7 @@ Partial Class PR_940_26
         Dim XYFormat As New StringFormat()
         Try
             Dim redImageSource As Image = Nothing
-            redImageSource = Image.FromHbitmap(My.Resources._26_f940_sa.GetHbitmap())
+            redImageSource = My.Resources._26_f940_sa
             ' Each call appends a new page, so the template and every field below land on that
             ' page only.
             C1PdfDocument1.NewPage()
@@ -152,7 +152,7 @@ Partial Class PR_940_26
         Dim XYFormat As New StringFormat()
         Try
             Dim redImageSource As Image = Nothing
-            redImageSource = Image.FromHbitmap(My.Resources._25_f940_v.GetHbitmap())
+            redImageSource = My.Resources._25_f940_v
             C1PdfDocument1.NewPage()
             If C1PictureBox4.Bounds.Location.Y < 0 Then
 

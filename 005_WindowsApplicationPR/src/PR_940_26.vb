@@ -69,10 +69,10 @@ Partial Class PR_940_26
         Select Case Utility.g_Year
             ' Only 2026 has background images. Any other year closes the form.
             Case 2026
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f940_1.GetHbitmap)
-                C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f940_2.GetHbitmap)
-                C1PictureBox3.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f940_sa.GetHbitmap)
-                C1PictureBox4.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f940_v.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources._26_f940_1
+                C1PictureBox2.BackgroundImage = My.Resources._26_f940_2
+                C1PictureBox3.BackgroundImage = My.Resources._26_f940_sa
+                C1PictureBox4.BackgroundImage = My.Resources._26_f940_v
             Case Else
                 ' Close does not leave this Sub, so the arrays below are still built and the
                 ' fields still filled before the form goes away.

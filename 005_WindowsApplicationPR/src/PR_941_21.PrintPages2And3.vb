@@ -36,7 +36,7 @@ Partial Class PR_941_21
                 Panel5.AutoScrollPosition = New Point(0, 0)
             End If
 
-            img = Image.FromHbitmap(My.Resources.f941_2_21.GetHbitmap)
+            img = My.Resources.f941_2_21
 
             S_fmt.LineAlignment = StringAlignment.Center
             S_fmt.Alignment = StringAlignment.Near
@@ -158,7 +158,7 @@ Partial Class PR_941_21
                 Panel2.AutoScrollPosition = New Point(0, 0)
             End If
 
-            img = Image.FromHbitmap(My.Resources.f941_3_21.GetHbitmap)
+            img = My.Resources.f941_3_21
 
             S_fmt.LineAlignment = StringAlignment.Center
             S_fmt.Alignment = StringAlignment.Near

@@ -28,7 +28,7 @@ Partial Class PR_941_21
             If C1PictureBox3.Bounds.Location.Y < 0 Then
                 Me.SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
-            img = Image.FromHbitmap(My.Resources.f941sb_17.GetHbitmap)
+            img = My.Resources.f941sb_17
             ' The image is stretched to PageRectangle. The fixed offsets below line up with the
             ' form's boxes only while the page size stays as it is.
             Me.C1PdfDocument1.DrawImage(img, Me.C1PdfDocument1.PageRectangle)

@@ -29,7 +29,7 @@ Partial Friend Class PR_941_21
             ' Only 2021 has a form image here, so another year needs its own Case and resource.
             Select Case g_Year
                 Case 2021
-                    PrintImage = System.Drawing.Image.FromHbitmap(My.Resources.f941_v_21.GetHbitmap())
+                    PrintImage = My.Resources.f941_v_21
             End Select
             ' The image fills the whole page and is drawn first so the text drawn after it lands
             ' on top.

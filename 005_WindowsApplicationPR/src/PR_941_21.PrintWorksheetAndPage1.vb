@@ -50,7 +50,7 @@ Partial Friend Class PR_941_21
 
             '2021
             If g_Year = 2021 Then
-                Workpicture6 = Image.FromHbitmap(My.Resources.Worksheet_1_21.GetHbitmap())
+                Workpicture6 = My.Resources.Worksheet_1_21
             End If
 
             C1PdfDocument1.DrawImage(Workpicture6, C1PdfDocument1.PageRectangle)
@@ -107,7 +107,7 @@ Partial Friend Class PR_941_21
             End If
 
             '2021
-            Workpicture1 = Image.FromHbitmap(My.Resources.f941_1_21.GetHbitmap())
+            Workpicture1 = My.Resources.f941_1_21
             ' This page image is the 2021 one whatever g_Year holds.
             C1PdfDocument1.DrawImage(Workpicture1, C1PdfDocument1.PageRectangle)
 

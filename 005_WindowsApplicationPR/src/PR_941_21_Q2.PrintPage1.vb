@@ -71,7 +71,7 @@ Partial Class PR_941_21_Q2
             If InitialLocation.Y < 0 Then
                 Me.Panel1.AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
-            myImage = System.Drawing.Image.FromHbitmap(My.Resources.f941_1_21_q2.GetHbitmap())
+            myImage = My.Resources.f941_1_21_q2
 
             ' The form image is stretched to the whole page and drawn before any text, so the
             ' values print on top of it. BoxWidth and BoxHeight only fit while the image fills

@@ -36,7 +36,7 @@ Partial Class PR_941_21_Q2
                 Panel5.AutoScrollPosition = New Point(0, 0)
 
             End If
-            _Image = Image.FromHbitmap(My.Resources.f941_2_21_q2.GetHbitmap)
+            _Image = My.Resources.f941_2_21_q2
 
             ' The rectangle is 25 high and text is centred in it. The baseline therefore sits
             ' about 12 units below the scaled top of the control.
@@ -199,7 +199,7 @@ Partial Class PR_941_21_Q2
                 Panel2.AutoScrollPosition = New Point(0, 0)
 
             End If
-            _Image = Image.FromHbitmap(My.Resources.f941_3_21_q2.GetHbitmap)
+            _Image = My.Resources.f941_3_21_q2
 
             _StringFormat.LineAlignment = StringAlignment.Center
             _StringFormat.Alignment = StringAlignment.Near

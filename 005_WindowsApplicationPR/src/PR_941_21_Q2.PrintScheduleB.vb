@@ -42,9 +42,7 @@ Partial Class PR_941_21_Q2
             If C1PictureBox3.Bounds.Location.Y < 0 Then
                 Panel3.AutoScrollPosition = New Point(0, 0)
             End If
-            ' The resource bitmap is passed through a GDI bitmap handle to get an Image for C1Pdf
-            ' to draw.
-            img = Image.FromHbitmap(My.Resources.f941sb_17.GetHbitmap())
+            img = My.Resources.f941sb_17
             ' The form image is stretched to the full page rectangle. All offsets below are
             ' measured from the page's top-left corner, so they match the form only while the
             ' image fills the page this way.

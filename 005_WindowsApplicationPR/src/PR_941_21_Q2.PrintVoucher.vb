@@ -59,7 +59,7 @@ Partial Friend Class PR_941_21_Q2
 
                 Case 2021
 
-                    img = Image.FromHbitmap(My.Resources.f941_v_21_q2.GetHbitmap())
+                    img = My.Resources.f941_v_21_q2
 
             End Select
 

@@ -47,16 +47,16 @@ Partial Friend Class PR_941_22
             Select Case g_Quarter
                 Case 1
 
-                    C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f941_1_22.GetHbitmap())
-                    C1PictureBox5.BackgroundImage = Image.FromHbitmap(My.Resources.f941_2_22.GetHbitmap())
-                    C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.f941_3_22.GetHbitmap())
-                    C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources.f941_v_22.GetHbitmap())
+                    C1PictureBox1.BackgroundImage = My.Resources.f941_1_22
+                    C1PictureBox5.BackgroundImage = My.Resources.f941_2_22
+                    C1PictureBox2.BackgroundImage = My.Resources.f941_3_22
+                    C1PictureBox4.BackgroundImage = My.Resources.f941_v_22
                 ' Quarters 2 to 4 of 2022 share the q2 images.
                 Case Else
-                    C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f941_1_22_q2.GetHbitmap())
-                    C1PictureBox5.BackgroundImage = Image.FromHbitmap(My.Resources.f941_2_22_q2.GetHbitmap())
-                    C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.f941_3_22_q2.GetHbitmap())
-                    C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources.f941_v_22_q2.GetHbitmap())
+                    C1PictureBox1.BackgroundImage = My.Resources.f941_1_22_q2
+                    C1PictureBox5.BackgroundImage = My.Resources.f941_2_22_q2
+                    C1PictureBox2.BackgroundImage = My.Resources.f941_3_22_q2
+                    C1PictureBox4.BackgroundImage = My.Resources.f941_v_22_q2
                     ' These are the same three boxes locked in the 2023 branch, so keep both lists
                     ' in step.
                     TextBox187.Enabled = False
@@ -69,10 +69,10 @@ Partial Friend Class PR_941_22
 
         Else 'From 2023
             ' Every year other than 2022 lands here, including earlier years.
-            C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f941_1_23.GetHbitmap())
-            C1PictureBox5.BackgroundImage = Image.FromHbitmap(My.Resources.f941_2_23.GetHbitmap())
-            C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.f941_3_23.GetHbitmap())
-            C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources.f941_v_23.GetHbitmap())
+            C1PictureBox1.BackgroundImage = My.Resources.f941_1_23
+            C1PictureBox5.BackgroundImage = My.Resources.f941_2_23
+            C1PictureBox2.BackgroundImage = My.Resources.f941_3_23
+            C1PictureBox4.BackgroundImage = My.Resources.f941_v_23
 
             TextBox187.Enabled = False
             TextBox187.BackColor = Color.LightGray

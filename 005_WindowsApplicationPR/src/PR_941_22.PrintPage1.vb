@@ -53,11 +53,11 @@ Partial Friend Class PR_941_22
             ' other year uses the f941_1_23 image.
             If g_Year = 2022 Then
                 Select Case g_Quarter
-                    Case 1 : img1 = System.Drawing.Image.FromHbitmap(My.Resources.f941_1_22.GetHbitmap())
-                    Case Else : img1 = System.Drawing.Image.FromHbitmap(My.Resources.f941_1_22_q2.GetHbitmap())
+                    Case 1 : img1 = My.Resources.f941_1_22
+                    Case Else : img1 = My.Resources.f941_1_22_q2
                 End Select
             Else
-                img1 = System.Drawing.Image.FromHbitmap(My.Resources.f941_1_23.GetHbitmap())
+                img1 = My.Resources.f941_1_23
             End If
             ' The image fills the whole page and must be drawn before any text, or it would cover
             ' the values.

@@ -44,12 +44,12 @@ Partial Friend Class PR_941_22
             ' q2 image, and any other year gets the 2023 image.
             If (g_Year = 2022) Then
                 If (g_Quarter = 1) Then
-                    img = Image.FromHbitmap(My.Resources.Resources.f941_2_22.GetHbitmap)
+                    img = My.Resources.Resources.f941_2_22
                 Else
-                    img = Image.FromHbitmap(My.Resources.Resources.f941_2_22_q2.GetHbitmap)
+                    img = My.Resources.Resources.f941_2_22_q2
                 End If
             Else
-                img = Image.FromHbitmap(My.Resources.Resources.f941_2_23.GetHbitmap)
+                img = My.Resources.Resources.f941_2_23
             End If
 
             format1.LineAlignment = StringAlignment.Center
@@ -223,12 +223,12 @@ Partial Friend Class PR_941_22
             End If
             If (g_Year = 2022) Then
                 If (g_Quarter = 1) Then
-                    img = Image.FromHbitmap(My.Resources.Resources.f941_3_22.GetHbitmap)
+                    img = My.Resources.Resources.f941_3_22
                 Else
-                    img = Image.FromHbitmap(My.Resources.Resources.f941_3_22_q2.GetHbitmap)
+                    img = My.Resources.Resources.f941_3_22_q2
                 End If
             Else
-                img = Image.FromHbitmap(My.Resources.Resources.f941_3_23.GetHbitmap)
+                img = My.Resources.Resources.f941_3_23
             End If
 
             format1.LineAlignment = StringAlignment.Center

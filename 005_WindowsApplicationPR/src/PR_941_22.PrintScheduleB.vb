@@ -36,7 +36,7 @@ Partial Friend Class PR_941_22
             If C1PictureBox3.Bounds.Location.Y < 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
-            img = System.Drawing.Image.FromHbitmap(My.Resources.f941sb_17.GetHbitmap)
+            img = My.Resources.f941sb_17
             'PDF file will be created with portrait setting
             'White space will be shown in landscape form if printed.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

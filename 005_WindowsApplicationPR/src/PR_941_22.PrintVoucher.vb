@@ -35,13 +35,13 @@ Partial Friend Class PR_941_22
             If g_Year = 2022 Then
                 Select Case g_Quarter
                     Case 1
-                        F_image = System.Drawing.Image.FromHbitmap(My.Resources.f941_v_22.GetHbitmap)
+                        F_image = My.Resources.f941_v_22
                     Case Else
-                        F_image = System.Drawing.Image.FromHbitmap(My.Resources.f941_v_22_q2.GetHbitmap)
+                        F_image = My.Resources.f941_v_22_q2
 
                 End Select
             Else
-                F_image = System.Drawing.Image.FromHbitmap(My.Resources.f941_v_23.GetHbitmap)
+                F_image = My.Resources.f941_v_23
             End If
 
 

@@ -42,10 +42,10 @@ Partial Class PR_941_23
         ' calling this a second time would duplicate every box.
         Call GetMounthCollections()
 
-        C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f941_1_23.GetHbitmap)
-        C1PictureBox5.BackgroundImage = Image.FromHbitmap(My.Resources.f941_2_23.GetHbitmap)
-        C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.f941_3_23.GetHbitmap)
-        C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources.f941_v_23.GetHbitmap)
+        C1PictureBox1.BackgroundImage = My.Resources.f941_1_23
+        C1PictureBox5.BackgroundImage = My.Resources.f941_2_23
+        C1PictureBox2.BackgroundImage = My.Resources.f941_3_23
+        C1PictureBox4.BackgroundImage = My.Resources.f941_v_23
 
         ' These three boxes are disabled and grayed so they cannot be typed into.
         TextBox187.Enabled = False

@@ -52,7 +52,7 @@ Partial Class PR_941_23
             End If
             ' The blank form is drawn first and stretched over the whole page rectangle, so the
             ' text drawn afterwards lands on top of it.
-            img = Image.FromHbitmap(My.Resources.f941_1_23.GetHbitmap)
+            img = My.Resources.f941_1_23
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
 

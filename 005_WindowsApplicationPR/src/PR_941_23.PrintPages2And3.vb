@@ -44,7 +44,7 @@ Partial Class PR_941_23
                 ' field would print off its box.
                 Panel5.AutoScrollPosition = New Point(0, 0)
             End If
-            bmp1 = System.Drawing.Image.FromHbitmap(My.Resources.f941_2_23.GetHbitmap())
+            bmp1 = My.Resources.f941_2_23
 
             ' Each text box below is 25 units tall, and centring puts the text in the middle of
             ' that band, below the field's scaled top.
@@ -196,7 +196,7 @@ Partial Class PR_941_23
                 ' Resets the scroll before any Location is read, as on page 2.
                 Panel2.AutoScrollPosition = New Point(0, 0)
             End If
-            bmp1 = System.Drawing.Image.FromHbitmap(My.Resources.f941_3_23.GetHbitmap())
+            bmp1 = My.Resources.f941_3_23
 
             sf1.LineAlignment = StringAlignment.Center
 

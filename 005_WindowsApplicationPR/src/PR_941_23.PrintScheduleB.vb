@@ -33,7 +33,7 @@ Partial Friend Class PR_941_23
             End If
 
             'DRAW TRANSPARENT WATERMARK IMAGE
-            WatermarkImage = Drawing.Image.FromHbitmap(My.Resources.Resources.f941sb_17.GetHbitmap())
+            WatermarkImage = My.Resources.Resources.f941sb_17
             ' The form image is stretched over the whole page rectangle and drawn before any text,
             ' so the text lands on top of it. Drawing it later would cover the values, and every
             ' offset below assumes the image fills the page.

@@ -30,7 +30,7 @@ Partial Class PR_941_23
             If C1PictureBox4.Bounds.Location.Y < 0 Then
                 Panel4.AutoScrollPosition = New Drawing.Point(0, 0)
             End If
-            _Image = Image.FromHbitmap(My.Resources.f941_v_23.GetHbitmap)
+            _Image = My.Resources.f941_v_23
             ' The image is stretched to the page rectangle, so the fixed offsets below line up
             ' with the form only at this page size.
             C1PdfDocument1.DrawImage(_Image, C1PdfDocument1.PageRectangle)

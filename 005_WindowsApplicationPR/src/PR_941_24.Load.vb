@@ -39,14 +39,14 @@ Partial Class PR_941_24
         '*************************************************************************************************************/
         Select Case CInt(Utility.g_Year)
             Case 2024
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f941_1_24.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.f941_2_24.GetHbitmap())
-                C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources.f941_v_24.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.f941_1_24
+                C1PictureBox2.BackgroundImage = My.Resources.f941_2_24
+                C1PictureBox4.BackgroundImage = My.Resources.f941_v_24
 
             Case 2025
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f941_1_25.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources.f941_2_25.GetHbitmap())
-                C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources.f941_V_25.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.f941_1_25
+                C1PictureBox2.BackgroundImage = My.Resources.f941_2_25
+                C1PictureBox4.BackgroundImage = My.Resources.f941_V_25
 
         End Select
         '--------------------------------------------------------------------------------------------------------------

@@ -59,10 +59,10 @@ Partial Friend Class PR_941_24
                     If My.Computer.FileSystem.FileExists(g_strPayrollImagePath & eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(598500)) = True Then
                         pic = Image.FromFile(g_strPayrollImagePath & eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(598530))
                     Else
-                        pic = Image.FromHbitmap(My.Resources.f941_1_25.GetHbitmap)
+                        pic = My.Resources.f941_1_25
                     End If
                 Case 0
-                    pic = System.Drawing.Image.FromHbitmap(My.Resources.f941_1_24.GetHbitmap)
+                    pic = My.Resources.f941_1_24
             End Select
             ' The page image is stretched over the whole page rectangle and drawn first, so every
             ' field below is positioned relative to the page origin and drawn on top of it.

@@ -39,7 +39,7 @@ Partial Class PR_941_24
             If My.Computer.FileSystem.FileExists(g_strPayrollImagePath & eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(598826)) Then
                 img = Image.FromFile(g_strPayrollImagePath & eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(598858))
             Else
-                img = Image.FromHbitmap(My.Resources.f941_sb_24.GetHbitmap)
+                img = My.Resources.f941_sb_24
             End If
             ' The image is stretched over the whole page and drawn before any text, so the entries
             ' print on top of it. The fixed coordinates below only line up with the form while the

@@ -61,10 +61,10 @@ Partial Friend Class PR_941_24
                     If My.Computer.FileSystem.FileExists(g_strPayrollImagePath & "f941_V_25.bmp") = True Then
                         oImage = Drawing.Image.FromFile(g_strPayrollImagePath & "f941_V_25.bmp")
                     Else
-                        oImage = Drawing.Image.FromHbitmap(My.Resources.f941_V_25.GetHbitmap)
+                        oImage = My.Resources.f941_V_25
                     End If
                 Case 2024
-                    oImage = Drawing.Image.FromHbitmap(My.Resources.f941_v_24.GetHbitmap)
+                    oImage = My.Resources.f941_v_24
             End Select
 
             ' The image is stretched over the whole page rectangle, so the offsets below are page

@@ -59,13 +59,13 @@ Partial Class PR_941_26
         If g_Year = 2026 Then
             ' The page images are set only when g_Year is 2026; for any other year the picture
             ' boxes keep the background they already have.
-            Dim img1 As Image = Image.FromHbitmap(My.Resources._26_f941_1.GetHbitmap)
+            Dim img1 As Image = My.Resources._26_f941_1
             C1PictureBox1.BackgroundImage = img1
             '
-            Dim img2 As Image = Image.FromHbitmap(My.Resources._26_f941_2.GetHbitmap)
+            Dim img2 As Image = My.Resources._26_f941_2
             C1PictureBox2.BackgroundImage = img2
             '
-            Dim img4 As Image = Image.FromHbitmap(My.Resources._26_f941_v.GetHbitmap)
+            Dim img4 As Image = My.Resources._26_f941_v
             C1PictureBox4.BackgroundImage = img4
         End If
 

@@ -45,13 +45,13 @@ Partial Friend Class PR_943_21
             Case 2021
                 ' Only year 2021 has form images; for any other g_Year the picture boxes keep
                 ' whatever background they already had.
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources._21_f943_1.GetHbitmap())
-                C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources._21_f943_2.GetHbitmap())
-                C1PictureBox3.BackgroundImage = Image.FromHbitmap(My.Resources._21_f943_3.GetHbitmap())
-                C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources._21_f943_v.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources._21_f943_1
+                C1PictureBox2.BackgroundImage = My.Resources._21_f943_2
+                C1PictureBox3.BackgroundImage = My.Resources._21_f943_3
+                C1PictureBox4.BackgroundImage = My.Resources._21_f943_v
 
-                C1PictureBox5.BackgroundImage = Image.FromHbitmap(My.Resources._20_f943a_1.GetHbitmap())
-                C1PictureBox6.BackgroundImage = Image.FromHbitmap(My.Resources._20_f943a_2.GetHbitmap())
+                C1PictureBox5.BackgroundImage = My.Resources._20_f943a_1
+                C1PictureBox6.BackgroundImage = My.Resources._20_f943a_2
         End Select
         myTextBoxArray1 = New TextBox() {TextBox36, TextBox37, TextBox38, TextBox39, TextBox40}
         myTextBoxArray2 = New TextBox() {TextBox50, TextBox51, TextBox52, TextBox53}

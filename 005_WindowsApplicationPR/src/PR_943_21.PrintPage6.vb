@@ -35,7 +35,7 @@ Partial Friend Class PR_943_21
             C1PdfDocument1.NewPage()
 
             'Έλεγχος για το αν είναι 2021
-            If g_Year = 2021 Then img = Drawing.Image.FromHbitmap(My.Resources._20_f943a_2.GetHbitmap)
+            If g_Year = 2021 Then img = My.Resources._20_f943a_2
 
             ' The background image is loaded only when g_Year is 2021.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

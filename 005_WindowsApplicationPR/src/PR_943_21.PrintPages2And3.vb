@@ -49,7 +49,7 @@ Partial Class PR_943_21
             C1PdfDocument1.NewPage()
             ' A background is loaded only when g_Year is 2021.
             If g_Year = 2021 Then
-                imgBackground = Image.FromHbitmap(My.Resources._21_f943_2.GetHbitmap())
+                imgBackground = My.Resources._21_f943_2
             End If
 
             ' The background covers the whole page rectangle and is drawn first so the marks are
@@ -260,7 +260,7 @@ Partial Class PR_943_21
             Dim imgBackground As System.Drawing.Image = Nothing
             C1PdfDocument1.NewPage()
             If g_Year = 2021 Then
-                imgBackground = Image.FromHbitmap(My.Resources._21_f943_3.GetHbitmap())
+                imgBackground = My.Resources._21_f943_3
             End If
 
             C1PdfDocument1.DrawImage(imgBackground, C1PdfDocument1.PageRectangle)

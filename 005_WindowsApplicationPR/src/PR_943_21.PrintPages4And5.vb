@@ -46,7 +46,7 @@ Partial Class PR_943_21
 
             Select Case g_Year
                 Case 2021
-                    bmp = System.Drawing.Bitmap.FromHbitmap(My.Resources._21_f943_v.GetHbitmap)
+                    bmp = My.Resources._21_f943_v
             End Select
             ' The image is stretched over the whole page rectangle so the fixed offsets below
             ' match the scanned form.
@@ -113,7 +113,7 @@ Partial Class PR_943_21
 
             Select Case g_Year
                 Case 2021
-                    bmp = System.Drawing.Bitmap.FromHbitmap(My.Resources._20_f943a_1.GetHbitmap)
+                    bmp = My.Resources._20_f943a_1
             End Select
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 

@@ -100,7 +100,7 @@ Partial Friend Class PR_943_21
             ' A page image exists only for 2021.
             Select Case g_Year
                 Case 2021
-                    MyImage = Drawing.Bitmap.FromHbitmap(My.Resources._21_f943_1.GetHbitmap)
+                    MyImage = My.Resources._21_f943_1
             End Select
             C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)
             ' Each text is centred vertically in its 25-unit band.

@@ -39,12 +39,12 @@ Partial Class PR_943_22
         Call GetScreenXMLInformation()
         Select Case g_Year
             Case 2022
-                C1PictureBox1.BackgroundImage = Drawing.Image.FromHbitmap(My.Resources._22_f943_1.GetHbitmap)
-                C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f943_2.GetHbitmap)
-                C1PictureBox3.BackgroundImage = Drawing.Image.FromHbitmap(My.Resources._22_f943_3.GetHbitmap)
-                C1PictureBox4.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f943_v.GetHbitmap)
-                C1PictureBox5.BackgroundImage = Drawing.Image.FromHbitmap(My.Resources._20_f943a_1.GetHbitmap)
-                C1PictureBox6.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._20_f943a_2.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources._22_f943_1
+                C1PictureBox2.BackgroundImage = My.Resources._22_f943_2
+                C1PictureBox3.BackgroundImage = My.Resources._22_f943_3
+                C1PictureBox4.BackgroundImage = My.Resources._22_f943_v
+                C1PictureBox5.BackgroundImage = My.Resources._20_f943a_1
+                C1PictureBox6.BackgroundImage = My.Resources._20_f943a_2
         End Select
 
         myTextBoxArray1 = New TextBox() {TextBox36, TextBox37, TextBox38, TextBox39, TextBox40}

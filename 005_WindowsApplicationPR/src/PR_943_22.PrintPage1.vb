@@ -104,7 +104,7 @@ Partial Friend Class PR_943_22
             ' The background scan is chosen by g_Year. Only 2022 has a case here.
             Select Case g_Year
                 Case 2022
-                    MyImage = System.Drawing.Image.FromHbitmap(My.Resources._22_f943_1.GetHbitmap)
+                    MyImage = My.Resources._22_f943_1
             End Select
             ' The scan is drawn first so that the text drawn afterwards appears on top of it.
             C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)

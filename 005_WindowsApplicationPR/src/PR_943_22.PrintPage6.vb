@@ -40,7 +40,7 @@ Partial Class PR_943_22
 
             C1PdfDocument1.NewPage()
             If Utility.g_Year = 2022 Then
-                img = Image.FromHbitmap(My.Resources._20_f943a_2.GetHbitmap())
+                img = My.Resources._20_f943a_2
             End If
 
             ' الرسم

@@ -41,7 +41,7 @@ Partial Class PR_943_22
             ' resource.
             Select Case g_Year
                 Case 2022
-                    img = Drawing.Image.FromHbitmap(My.Resources._22_f943_2.GetHbitmap)
+                    img = My.Resources._22_f943_2
             End Select
 
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
@@ -172,7 +172,7 @@ Partial Class PR_943_22
             C1PdfDocument1.NewPage()
             Select Case g_Year
                 Case 2022
-                    img = Drawing.Image.FromHbitmap(My.Resources._22_f943_3.GetHbitmap)
+                    img = My.Resources._22_f943_3
             End Select
 
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

@@ -56,7 +56,7 @@ Partial Class PR_943_22
             C1PdfDocument1.NewPage()
 
             If Utility.g_Year = 2022 Then
-                img = Image.FromHbitmap(My.Resources._22_f943_v.GetHbitmap)
+                img = My.Resources._22_f943_v
             End If
 
             ' The background is drawn right after NewPage and before any text, so the strings that
@@ -149,7 +149,7 @@ Partial Class PR_943_22
             C1PdfDocument1.NewPage()
 
             If Utility.g_Year = 2022 Then
-                img = Image.FromHbitmap(My.Resources._20_f943a_1.GetHbitmap)
+                img = My.Resources._20_f943a_1
             End If
 
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

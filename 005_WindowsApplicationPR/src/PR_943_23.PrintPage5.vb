@@ -40,7 +40,7 @@ Partial Friend Class PR_943_23
 
             Select Case Utility.g_Year
                 Case 2023
-                    mapImage = System.Drawing.Image.FromHbitmap(My.Resources._20_f943a_1.GetHbitmap())
+                    mapImage = My.Resources._20_f943a_1
             End Select
 
             ' The image is drawn before any text so the text lands on top of it, and it fills the

@@ -36,7 +36,7 @@ Partial Friend Class PR_943_23
             ' Only 2023 has a form image; for any other year img stays Nothing.
             Select Case Utility.g_Year
                 Case 2023
-                    img = Image.FromHbitmap(My.Resources._20_f943a_2.GetHbitmap)
+                    img = My.Resources._20_f943a_2
             End Select
 
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

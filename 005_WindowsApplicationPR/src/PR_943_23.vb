@@ -86,12 +86,12 @@ Partial Class PR_943_23
         Call GetScreenXMLInformation()
         ' Form images are replaced only for 2023. Other years keep whatever the designer set.
         If g_Year = 2023 Then
-            Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._23_f943_1.GetHbitmap())
-            Me.C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._23_f943_2.GetHbitmap())
-            Me.C1PictureBox3.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._23_f943_3.GetHbitmap())
-            Me.C1PictureBox4.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._23_f943_v.GetHbitmap())
-            Me.C1PictureBox5.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._20_f943a_1.GetHbitmap())
-            Me.C1PictureBox6.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._20_f943a_2.GetHbitmap())
+            Me.C1PictureBox1.BackgroundImage = My.Resources._23_f943_1
+            Me.C1PictureBox2.BackgroundImage = My.Resources._23_f943_2
+            Me.C1PictureBox3.BackgroundImage = My.Resources._23_f943_3
+            Me.C1PictureBox4.BackgroundImage = My.Resources._23_f943_v
+            Me.C1PictureBox5.BackgroundImage = My.Resources._20_f943a_1
+            Me.C1PictureBox6.BackgroundImage = My.Resources._20_f943a_2
         End If
 
         ' Both arrays must exist before RetrieveGeneralInfomation, which writes one character per

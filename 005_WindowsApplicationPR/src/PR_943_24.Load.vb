@@ -65,10 +65,10 @@ Partial Friend Class PR_943_24
         ' Page images are replaced only for 2024; other years leave them unchanged.
         If g_Year = 2024 Then
             ' Insert Image For Form 943
-            Me.C1PictureBox1.BackgroundImage = CType(Image.FromHbitmap(My.Resources._24_f943_1.GetHbitmap), Global.System.Drawing.Image)
-            Me.C1PictureBox4.BackgroundImage = CType(Image.FromHbitmap(My.Resources._24_f943_v.GetHbitmap), Global.System.Drawing.Image)
-            Me.C1PictureBox5.BackgroundImage = CType(Image.FromHbitmap(My.Resources._24_f943a_1.GetHbitmap), Global.System.Drawing.Image)
-            Me.C1PictureBox6.BackgroundImage = CType(Image.FromHbitmap(My.Resources._24_f943a_2.GetHbitmap), Global.System.Drawing.Image)
+            Me.C1PictureBox1.BackgroundImage = CType(My.Resources._24_f943_1, Global.System.Drawing.Image)
+            Me.C1PictureBox4.BackgroundImage = CType(My.Resources._24_f943_v, Global.System.Drawing.Image)
+            Me.C1PictureBox5.BackgroundImage = CType(My.Resources._24_f943a_1, Global.System.Drawing.Image)
+            Me.C1PictureBox6.BackgroundImage = CType(My.Resources._24_f943a_2, Global.System.Drawing.Image)
         End If
 
         ' Get Form's Collections

@@ -77,7 +77,7 @@ Partial Friend Class PR_943_24
             Dim img As Image = Nothing
             ' A background exists only for 2024. For any other year img stays Nothing.
             Select Case g_Year
-                Case 2024 : img = Image.FromHbitmap(My.Resources._24_f943_1.GetHbitmap)
+                Case 2024 : img = My.Resources._24_f943_1
 
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

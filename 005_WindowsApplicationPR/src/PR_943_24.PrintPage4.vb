@@ -45,7 +45,7 @@ Partial Class PR_943_24
 
             ' Only year 2024 loads a form image.
             If g_Year = 2024 Then
-                oImage = System.Drawing.Image.FromHbitmap(My.Resources._24_f943a_2.GetHbitmap)
+                oImage = My.Resources._24_f943a_2
             End If
 
             C1PdfDocument1.DrawImage(oImage, C1PdfDocument1.PageRectangle)

@@ -27,7 +27,7 @@ Partial Friend Class PR_943_24
             C1PdfDocument1.NewPage()
             Select Case Utility.g_Year
                 Case 2024
-                    p = System.Drawing.Image.FromHbitmap(My.Resources._24_f943_v.GetHbitmap)
+                    p = My.Resources._24_f943_v
             End Select
             C1PdfDocument1.DrawImage(p, C1PdfDocument1.PageRectangle)
             sf_3.LineAlignment = StringAlignment.Center
@@ -84,7 +84,7 @@ Partial Friend Class PR_943_24
             ' Only 2024 has a background image. For any other year p stays Nothing.
             Select Case Utility.g_Year
                 Case 2024
-                    p = System.Drawing.Image.FromHbitmap(My.Resources._24_f943a_1.GetHbitmap)
+                    p = My.Resources._24_f943a_1
             End Select
             C1PdfDocument1.DrawImage(p, C1PdfDocument1.PageRectangle)
             sf_3.LineAlignment = StringAlignment.Center

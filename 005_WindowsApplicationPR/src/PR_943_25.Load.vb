@@ -99,17 +99,17 @@ Partial Friend Class PR_943_25
         ' background. Both years use the same 2024 Form 943-A pages.
         Select Case g_Year
             Case 2026
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources._26_f943_1.GetHbitmap())
-                Me.C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources._26_f943_2.GetHbitmap())
-                Me.C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources._26_f943_v.GetHbitmap())
-                Me.C1PictureBox5.BackgroundImage = Image.FromHbitmap(My.Resources._24_f943a_1.GetHbitmap())
-                Me.C1PictureBox6.BackgroundImage = Image.FromHbitmap(My.Resources._24_f943a_2.GetHbitmap())
+                Me.C1PictureBox1.BackgroundImage = My.Resources._26_f943_1
+                Me.C1PictureBox2.BackgroundImage = My.Resources._26_f943_2
+                Me.C1PictureBox4.BackgroundImage = My.Resources._26_f943_v
+                Me.C1PictureBox5.BackgroundImage = My.Resources._24_f943a_1
+                Me.C1PictureBox6.BackgroundImage = My.Resources._24_f943a_2
             Case 2025
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources._25_f943_1.GetHbitmap())
-                Me.C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources._25_f943_2.GetHbitmap())
-                Me.C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources._25_f943_3.GetHbitmap())
-                Me.C1PictureBox5.BackgroundImage = Image.FromHbitmap(My.Resources._24_f943a_1.GetHbitmap())
-                Me.C1PictureBox6.BackgroundImage = Image.FromHbitmap(My.Resources._24_f943a_2.GetHbitmap())
+                Me.C1PictureBox1.BackgroundImage = My.Resources._25_f943_1
+                Me.C1PictureBox2.BackgroundImage = My.Resources._25_f943_2
+                Me.C1PictureBox4.BackgroundImage = My.Resources._25_f943_3
+                Me.C1PictureBox5.BackgroundImage = My.Resources._24_f943a_1
+                Me.C1PictureBox6.BackgroundImage = My.Resources._24_f943a_2
         End Select
         ' Each array holds one character per box: nine for the EIN, five for the preparer middle
         ' name and four for the year.

@@ -37,7 +37,7 @@ Partial Friend Class PR_943_25
             ' any other year _imageToDraw stays Nothing.
             Select Case g_Year
                 Case 1 + 2025
-                    _imageToDraw = Image.FromHbitmap(My.Resources._26_f943_1.GetHbitmap)
+                    _imageToDraw = My.Resources._26_f943_1
                 Case 0 + 2025
                     _imageToDraw = Image.FromFile(g_strPayrollImagePath & "25_f943.png")
             End Select

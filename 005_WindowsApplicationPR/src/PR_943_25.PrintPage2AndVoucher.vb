@@ -68,7 +68,7 @@ Partial Class PR_943_25
                 Case 2026
                     ' The 2026 image comes from an embedded resource. The 2025 image is read from
                     ' a file under g_strPayrollImagePath.
-                    image1 = Bitmap.FromHbitmap(My.Resources._26_f943_2.GetHbitmap)
+                    image1 = My.Resources._26_f943_2
                 Case 2025
                     image1 = Bitmap.FromFile(g_strPayrollImagePath & "f943_270724.jpg")
             End Select
@@ -274,7 +274,7 @@ Partial Class PR_943_25
                 Case 2026
                     ' The 2026 back image comes from an embedded resource. The 2025 one is read
                     ' from g_strPayrollImagePath.
-                    image4 = Bitmap.FromHbitmap(My.Resources._26_f943_v.GetHbitmap)
+                    image4 = My.Resources._26_f943_v
                 Case 2025
                     image4 = Bitmap.FromFile(g_strPayrollImagePath & "f943_270724v.jpg")
             End Select

@@ -47,7 +47,7 @@ Partial Friend Class PR_943_25
             Select Case g_Year
 
                 Case 2025, 2026
-                    pic24 = System.Drawing.Image.FromHbitmap(My.Resources._24_f943a_1.GetHbitmap())
+                    pic24 = My.Resources._24_f943a_1
 
 
             End Select

@@ -45,7 +45,7 @@ Partial Friend Class PR_943_25
             ' Only 2025 and 2026 pick a background image in this Select.
             Select Case g_Year
                 Case 2025, 2026
-                    Bimg = System.Drawing.Image.FromHbitmap(My.Resources._24_f943a_2.GetHbitmap())
+                    Bimg = My.Resources._24_f943a_2
             End Select
             C1PdfDocument1.DrawImage(Bimg, C1PdfDocument1.PageRectangle)
             sf.LineAlignment = StringAlignment.Center

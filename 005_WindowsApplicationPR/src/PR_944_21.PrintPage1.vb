@@ -43,7 +43,7 @@ Partial Friend Class PR_944_21
             ' blank form.
             Select Case g_Year
                 Case 2023
-                    printImage = System.Drawing.Image.FromHbitmap(My.Resources._23_f944_1.GetHbitmap())
+                    printImage = My.Resources._23_f944_1
             End Select
             ' The image is drawn before any text so the entries appear on top of it.
             C1PdfDocument1.DrawImage(printImage, Me.C1PdfDocument1.PageRectangle)

@@ -59,7 +59,7 @@ Partial Friend Class PR_944_21
             Me.C1PdfDocument1.NewPage()
             ' The background image is loaded only when the year is 2023.
             If Utility.g_Year = 2023 Then
-                objImage = Image.FromHbitmap(My.Resources._23_f944_2.GetHbitmap)
+                objImage = My.Resources._23_f944_2
             End If
 
             Me.C1PdfDocument1.DrawImage(objImage, Me.C1PdfDocument1.PageRectangle)

@@ -88,7 +88,7 @@ Partial Class PR_944_21
             ' Only a tax year of 2023 selects a form image here.
             Select Case g_Year
                 Case 2023
-                    imageToPrint = Image.FromHbitmap(My.Resources._23_f944_3.GetHbitmap)
+                    imageToPrint = My.Resources._23_f944_3
                 Case Else
             End Select
             ' The image fills the whole page rectangle. The Column and Line factors assume the
@@ -274,7 +274,7 @@ Partial Class PR_944_21
 
             Select Case g_Year
                 Case 2023
-                    imageToPrint = Image.FromHbitmap(My.Resources._23_f944_v.GetHbitmap)
+                    imageToPrint = My.Resources._23_f944_v
                 Case Else
             End Select
             C1PdfDocument1.DrawImage(imageToPrint, C1PdfDocument1.PageRectangle)

@@ -17,10 +17,10 @@ Partial Class PR_944_23
         ' backgrounds they already have.
         Select Case CInt(g_Year)
             Case 2023
-                Me.C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_1.GetHbitmap)
-                Me.C1PictureBox2.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_2.GetHbitmap)
-                Me.C1PictureBox3.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_3.GetHbitmap)
-                Me.C1PictureBox4.BackgroundImage = Image.FromHbitmap(My.Resources._23_f944_v.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._23_f944_1
+                Me.C1PictureBox2.BackgroundImage = My.Resources._23_f944_2
+                Me.C1PictureBox3.BackgroundImage = My.Resources._23_f944_3
+                Me.C1PictureBox4.BackgroundImage = My.Resources._23_f944_v
         End Select
 
         Call GetMounthCollections()

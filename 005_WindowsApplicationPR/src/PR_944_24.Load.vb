@@ -15,9 +15,9 @@ Partial Friend Class PR_944_24
             ' Only 2024 loads form images here; for other years the picture boxes keep whatever
             ' they already hold.
             Case 2024
-                Me.C1PictureBox1.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._24_f944_1.GetHbitmap)
-                Me.C1PictureBox2.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._24_f944_2.GetHbitmap)
-                Me.C1PictureBox4.BackgroundImage = System.Drawing.Bitmap.FromHbitmap(My.Resources._24_f944_v.GetHbitmap)
+                Me.C1PictureBox1.BackgroundImage = My.Resources._24_f944_1
+                Me.C1PictureBox2.BackgroundImage = My.Resources._24_f944_2
+                Me.C1PictureBox4.BackgroundImage = My.Resources._24_f944_v
         End Select
         ' Months must be filled before Calculate944, which writes month totals through
         ' Months(intMonth) in the January to December order of the Adds.

@@ -44,7 +44,7 @@ Partial Friend Class PR_944_24
             ' Only 2024 loads a form image. For any other year p stays Nothing.
             Select Case Utility.g_Year
                 Case 2024
-                    p = System.Drawing.Image.FromHbitmap(My.Resources._24_f944_1.GetHbitmap)
+                    p = My.Resources._24_f944_1
             End Select
 
             ' The form image has to be drawn before the text, so the entered values print on top

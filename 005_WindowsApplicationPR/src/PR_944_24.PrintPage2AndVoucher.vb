@@ -42,7 +42,7 @@ Partial Class PR_944_24
             Select Case Utility.g_Year
 
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources._24_f944_2.GetHbitmap())
+                    img = My.Resources._24_f944_2
 
             End Select
 
@@ -245,7 +245,7 @@ Partial Class PR_944_24
             Select Case Utility.g_Year
 
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources._24_f944_v.GetHbitmap())
+                    img = My.Resources._24_f944_v
 
             End Select
 

@@ -15,9 +15,9 @@ Partial Class PR_944_25
         TempYear = g_Year
         Select Case TempYear
             Case 2025
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._25_f944_1.GetHbitmap)
-                C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._25_f944_2.GetHbitmap)
-                C1PictureBox4.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._25_f944_v.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources._25_f944_1
+                C1PictureBox2.BackgroundImage = My.Resources._25_f944_2
+                C1PictureBox4.BackgroundImage = My.Resources._25_f944_v
         End Select
         GetMounthCollections()
         Me.myTextBoxArray1 = New TextBox() {Me.TextBox1, Me.TextBox8, Me.TextBox20, Me.TextBox23, Me.TextBox24, Me.TextBox53, Me.TextBox54, Me.TextBox55, Me.TextBox56}

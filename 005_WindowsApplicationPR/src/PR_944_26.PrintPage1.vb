@@ -71,7 +71,7 @@ Partial Class PR_944_26
             ' The background must be drawn before any text so the entries sit on top of it. It is
             ' stretched to the full page rectangle, so the scale factors only hold for that page
             ' size.
-            img = Image.FromHbitmap(My.Resources._25_f944_1.GetHbitmap)
+            img = My.Resources._25_f944_1
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = StringAlignment.Center

@@ -87,7 +87,7 @@ Partial Friend Class PR_944_26
             C1PdfDocument1.NewPage()
             ' The form image is drawn first so that all text is drawn on top of it, and it is
             ' stretched over the whole page rectangle.
-            name1 = Image.FromHbitmap(My.Resources._25_f944_2.GetHbitmap)            ' printing graphic file ++++++++++++++++++++++
+            name1 = My.Resources._25_f944_2            ' printing graphic file ++++++++++++++++++++++
             C1PdfDocument1.DrawImage(name1, C1PdfDocument1.PageRectangle)
 
             ' Text is centred vertically in a 25-unit-high box whose top sits at the field's
@@ -261,7 +261,7 @@ Partial Friend Class PR_944_26
 
             Dim name1 As Image = Nothing
             C1PdfDocument1.NewPage()
-            name1 = Image.FromHbitmap(My.Resources._25_f944_v.GetHbitmap)            ' printing graphic file ++++++++++++++++++++++
+            name1 = My.Resources._25_f944_v            ' printing graphic file ++++++++++++++++++++++
             C1PdfDocument1.DrawImage(name1, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = StringAlignment.Center

@@ -9,9 +9,9 @@ Partial Class PR_944_26
 
     Private Sub PR_944_26_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
-        Me.C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f944_1.GetHbitmap())
-        Me.C1PictureBox2.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f944_2.GetHbitmap())
-        Me.C1PictureBox4.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources._26_f944_v.GetHbitmap())
+        Me.C1PictureBox1.BackgroundImage = My.Resources._26_f944_1
+        Me.C1PictureBox2.BackgroundImage = My.Resources._26_f944_2
+        Me.C1PictureBox4.BackgroundImage = My.Resources._26_f944_v
         ' GetTaxLiability writes Months.Item(intMonth) for months 1 to 12, so the twelve boxes
         ' must be added in month order before Calculate944 runs.
         Call GetMounthCollections()

@@ -74,7 +74,7 @@ Partial Class PR_W2Report
         ' 2024+ layout uses it without FieldNumber.
         DistanceField = 396
         image = Nothing
-        image = System.Drawing.Image.FromHbitmap(My.Resources.fw2_l_24.GetHbitmap)
+        image = My.Resources.fw2_l_24
 
         ' Lay thong diem in bao cao
         Call GetAdjustFormInformation("Print_Form_W2_Blank", x, y)

@@ -19,7 +19,7 @@ Inherits C1.Win.C1Ribbon.C1RibbonForm
 
         first = True
         Dim img As System.Drawing.Image = Nothing
-        img = Image.FromHbitmap(My.Resources.fw2_3_16.GetHbitmap)
+        img = My.Resources.fw2_3_16
         ' The first page gets its form background here, before the loop. Later pages redraw it
         ' after NewPage, so the first employee must not call NewPage.
         C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

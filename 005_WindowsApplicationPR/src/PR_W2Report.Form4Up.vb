@@ -30,7 +30,7 @@ Partial Friend Class PR_W2Report
 
         IsFirst = True
         Dim image As Drawing.Image = Nothing
-        image = System.Drawing.Image.FromHbitmap(My.Resources.fw2_4_16.GetHbitmap)
+        image = My.Resources.fw2_4_16
         ' The first page's background is drawn here, before any row is read, so the loop calls
         ' NewPage only from the second printed employee on.
         C1PdfDocument1.DrawImage(image, C1PdfDocument1.PageRectangle)

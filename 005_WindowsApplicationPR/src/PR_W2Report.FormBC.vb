@@ -44,9 +44,9 @@ Partial Friend Class PR_W2Report
         If g_Year > 2025 Then
             ' The layout switch uses g_Year > 2025 here and again further down. Changing the year
             ' boundary means changing every one of those tests together with this image choice.
-            t2Image = Image.FromHbitmap(My.Resources.fw2_bc_26.GetHbitmap)
+            t2Image = My.Resources.fw2_bc_26
         Else
-            t2Image = Image.FromHbitmap(My.Resources.fw2_bc_16.GetHbitmap)
+            t2Image = My.Resources.fw2_bc_16
         End If
 
         ' The first page's background is drawn before the loop. Later pages get theirs after

@@ -38,55 +38,55 @@ Partial Class PR_W2Report
             ' Years after 2025 use the _26 images, and every earlier year uses the _16 image. The
             ' field positions guarded by g_Year > 2025 below follow the same split.
             If g_Year > 2025 Then
-                img = Image.FromHbitmap(My.Resources.fw2_b_26.GetHbitmap)
+                img = My.Resources.fw2_b_26
             Else
-                img = Image.FromHbitmap(My.Resources.fw2_b_16.GetHbitmap) 'fw2_b_16 is used for 2021
+                img = My.Resources.fw2_b_16 'fw2_b_16 is used for 2021
             End If
         ElseIf g_SelectedForm = "W-2c" Then
             If g_Year > 2025 Then
-                img = Image.FromHbitmap(My.Resources.fw2_c_26.GetHbitmap)
+                img = My.Resources.fw2_c_26
             Else
-                img = Image.FromHbitmap(My.Resources.fw2_c_16.GetHbitmap) 'fw2_c_16 is used for 2021
+                img = My.Resources.fw2_c_16 'fw2_c_16 is used for 2021
             End If
         ElseIf g_SelectedForm = "W-2-1" Then
             If g_Year > 2025 Then
-                img = Image.FromHbitmap(My.Resources.fw2_1_26.GetHbitmap)
+                img = My.Resources.fw2_1_26
             Else
-                img = Image.FromHbitmap(My.Resources.fw2_1_16.GetHbitmap) 'fw2_1_16 is used for 2021
+                img = My.Resources.fw2_1_16 'fw2_1_16 is used for 2021
             End If
         ElseIf g_SelectedForm = "W-2-2" Then
             If g_Year > 2025 Then
-                img = Image.FromHbitmap(My.Resources.fw2_2_26.GetHbitmap)
+                img = My.Resources.fw2_2_26
             Else
-                img = Image.FromHbitmap(My.Resources.fw2_2_16.GetHbitmap) 'fw2_2_16 is used for 2021
+                img = My.Resources.fw2_2_16 'fw2_2_16 is used for 2021
             End If
         ElseIf g_SelectedForm = "W-2 Laser" Then
             ' Years 2021 through 2026 each map to their own laser image; for example, 2024 − 2021
             ' = 3 selects fw2_l_24. Any other year takes the Case Else image.
             Select Case g_Year - 2021
                 Case 5
-                    img = Image.FromHbitmap(My.Resources.fw2_l_26.GetHbitmap)
+                    img = My.Resources.fw2_l_26
                 Case 4
-                    img = Image.FromHbitmap(My.Resources.fw2_l_25.GetHbitmap)
+                    img = My.Resources.fw2_l_25
                 Case 3
-                    img = Image.FromHbitmap(My.Resources.fw2_l_24.GetHbitmap)
+                    img = My.Resources.fw2_l_24
                 Case 2
-                    img = Image.FromHbitmap(My.Resources.fw2_l_23.GetHbitmap)
+                    img = My.Resources.fw2_l_23
                 Case 1
-                    img = Image.FromHbitmap(My.Resources.fw2_l_22.GetHbitmap)
+                    img = My.Resources.fw2_l_22
                 Case 0
-                    img = Image.FromHbitmap(My.Resources.fw2_l_21.GetHbitmap)
+                    img = My.Resources.fw2_l_21
                 Case Else
-                    img = Image.FromHbitmap(My.Resources.fw2_l_20.GetHbitmap)
+                    img = My.Resources.fw2_l_20
             End Select
             ' Laser and the final Else forms are marked as blank documents. That is the only case
             ' in which the Final_W2 mark is printed.
             bBlankDocument = True
         Else
             If g_Year > 2025 Then
-                img = Image.FromHbitmap(My.Resources.fw2_d_26.GetHbitmap)
+                img = My.Resources.fw2_d_26
             Else
-                img = Image.FromHbitmap(My.Resources.fw2_d_16.GetHbitmap) 'fw2_d_16 is used for 2021
+                img = My.Resources.fw2_d_16 'fw2_d_16 is used for 2021
             End If
             bBlankDocument = True
         End If

@@ -19,7 +19,7 @@ Partial Class PR_W2Report
         Dim bImage As System.Drawing.Bitmap
         Dim bFirst As Boolean = True
         bImage = My.Resources.fw2_i_25
-        Dim MyImage As System.Drawing.Image = System.Drawing.Image.FromHbitmap(bImage.GetHbitmap)
+        Dim MyImage As System.Drawing.Image = bImage
         ' The first page's background is drawn before the loop, so the first ticked row reuses
         ' this page. If no row is ticked, the document still holds one blank form.
         C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)
@@ -68,7 +68,7 @@ Partial Class PR_W2Report
         Dim bImage As System.Drawing.Bitmap
         Dim bFirst As Boolean = True
         bImage = My.Resources.fw2_n_25
-        Dim MyImage As System.Drawing.Image = System.Drawing.Image.FromHbitmap(bImage.GetHbitmap)
+        Dim MyImage As System.Drawing.Image = bImage
         C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)
         Dim rect As RectangleF = C1PdfDocument1.PageRectangle  'tạo vùng in
         Dim sf As New StringFormat

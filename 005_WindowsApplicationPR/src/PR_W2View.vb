@@ -14,9 +14,9 @@ Friend Class PR_W2View
             Select Case g_Year
                 ' Tax years 2017 and 2018 use the fw2_17 layout image; every other year uses fw2.
                 Case 2017, 2018
-                    SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.fw2_17.GetHbitmap)
+                    SplitContainer1.Panel1.BackgroundImage = My.Resources.fw2_17
                 Case Else
-                    SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.fw2.GetHbitmap)
+                    SplitContainer1.Panel1.BackgroundImage = My.Resources.fw2
             End Select
             RetrieveInfomation()
         End If

@@ -47,17 +47,17 @@ Partial Class PR_W2c
             If RadioButton2.Checked = True Then
                 ' The copy of the form is picked from the radio buttons in this order, and the
                 ' first checked button wins.
-                oBMP = System.Drawing.Image.FromHbitmap(My.Resources.fw2c_b_14.GetHbitmap)
+                oBMP = My.Resources.fw2c_b_14
             ElseIf RadioButton3.Checked = True Then
-                oBMP = System.Drawing.Image.FromHbitmap(My.Resources.fw2c_c_14.GetHbitmap)
+                oBMP = My.Resources.fw2c_c_14
             ElseIf RadioButton4.Checked = True Then
-                oBMP = System.Drawing.Image.FromHbitmap(My.Resources.fw2c_d_14.GetHbitmap)
+                oBMP = My.Resources.fw2c_d_14
             ElseIf RadioButton5.Checked = True Then
-                oBMP = System.Drawing.Image.FromHbitmap(My.Resources.fw2c_1_14.GetHbitmap)
+                oBMP = My.Resources.fw2c_1_14
             Else
                 ' Any state other than buttons 2 to 5 being checked, including no button checked,
                 ' prints this copy.
-                oBMP = System.Drawing.Image.FromHbitmap(My.Resources.fw2c_2_14.GetHbitmap)
+                oBMP = My.Resources.fw2c_2_14
             End If
 
             ' When the panel is scrolled, this picture box's Location goes negative, and the

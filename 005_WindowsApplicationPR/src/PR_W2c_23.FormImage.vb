@@ -34,15 +34,15 @@ Partial Class PR_W2c_23
             ' The first checked button wins. When none of RadioButton2 to RadioButton5 is checked,
             ' the fw2c_2 image is used.
             If Me.RadioButton2.Checked = True Then
-                bitMapImage = Image.FromHbitmap(My.Resources.fw2c_b.GetHbitmap())
+                bitMapImage = My.Resources.fw2c_b
             ElseIf Me.RadioButton3.Checked = True Then
-                bitMapImage = Image.FromHbitmap(My.Resources.fw2c_c.GetHbitmap())
+                bitMapImage = My.Resources.fw2c_c
             ElseIf Me.RadioButton4.Checked = True Then
-                bitMapImage = Image.FromHbitmap(My.Resources.fw2c_d.GetHbitmap())
+                bitMapImage = My.Resources.fw2c_d
             ElseIf Me.RadioButton5.Checked = True Then
-                bitMapImage = Image.FromHbitmap(My.Resources.fw2c_1.GetHbitmap())
+                bitMapImage = My.Resources.fw2c_1
             Else
-                bitMapImage = Image.FromHbitmap(My.Resources.fw2c_2.GetHbitmap())
+                bitMapImage = My.Resources.fw2c_2
             End If
 
             ' Controls in an auto-scrolled panel report Location relative to the visible area, so

@@ -28,18 +28,18 @@ Partial Friend Class PR_W2c_26
             ' The first checked button among 2 to 5 picks the background copy. Any other choice,
             ' including none of them checked, falls through to fw2c_2.
             If RadioButton2.Checked Then
-                img = Image.FromHbitmap(My.Resources.fw2c_b.GetHbitmap)
+                img = My.Resources.fw2c_b
             Else
                 If RadioButton3.Checked Then
-                    img = Image.FromHbitmap(My.Resources.fw2c_c.GetHbitmap)
+                    img = My.Resources.fw2c_c
                 Else
                     If RadioButton4.Checked Then
-                        img = Image.FromHbitmap(My.Resources.fw2c_d.GetHbitmap)
+                        img = My.Resources.fw2c_d
                     Else
                         If RadioButton5.Checked Then
-                            img = Image.FromHbitmap(My.Resources.fw2c_1.GetHbitmap)
+                            img = My.Resources.fw2c_1
                         Else
-                            img = Image.FromHbitmap(My.Resources.fw2c_2.GetHbitmap)
+                            img = My.Resources.fw2c_2
                         End If
                     End If
                 End If

@@ -37,17 +37,17 @@ Public Class PR_W3Report
         ' Years without a Case here, including 2026, leave imgHeader as Nothing.
         Select Case g_Year
             Case 2025
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_l_25.GetHbitmap())
+                imgHeader = My.Resources.fw3_l_25
             Case 2024
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_24_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_24_l
             Case 2023
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_23_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_23_l
             Case 2022
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_22_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_22_l
             Case 2021
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_21_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_21_l
             Case 2020
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_20_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_20_l
         End Select
         ' Clear empties the shared C1PdfDocument1 so pages from an earlier print are not carried
         ' into this one.
@@ -115,19 +115,19 @@ Public Class PR_W3Report
 
         Select Case g_Year
             Case 2026
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.fw3_26.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3_26
             Case 2025
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.fw3_25.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3_25
             Case 2024
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.fw3_24.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3_24
             Case 2023
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.fw3_23.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3_23
             Case 2022
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.fw3_22.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3_22
             Case 2021
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.fw3_21.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3_21
             Case 2020
-                C1PictureBox1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.fw3_20.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3_20
             ' Close does not leave this method, so the array and the retrievals below still run
             ' before the form closes.
             Case Else
@@ -265,17 +265,17 @@ Public Class PR_W3Report
             Case 2026
                 imgHeader = Global.System.Drawing.Image.FromFile(g_strPayrollImagePath + "fw3_26_l.jpg")
             Case 2025
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_l_25.GetHbitmap())
+                imgHeader = My.Resources.fw3_l_25
             Case 2024
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_24_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_24_l
             Case 2023
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_23_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_23_l
             Case 2022
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_22_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_22_l
             Case 2021
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_21_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_21_l
             Case 2020
-                imgHeader = Image.FromHbitmap(My.Resources.fw3_20_l.GetHbitmap())
+                imgHeader = My.Resources.fw3_20_l
         End Select
         ' Clear empties the shared C1PdfDocument1 so pages from an earlier print are not carried
         ' into this one.

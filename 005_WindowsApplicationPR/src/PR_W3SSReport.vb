@@ -36,10 +36,10 @@ Public Class PR_W3SSReport
         Me.VisualStyle = g_ProgramVisualStyle
         Select Case g_Year
             Case 2026
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.fw3ss_26.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3ss_26
                 ActPrintCopy1.Visible = True
             Case 2025
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.fw3ss_25.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.fw3ss_25
             Case Else
                 ' Close does not leave this handler. The initialization below still runs.
                 Me.Close()

@@ -45,9 +45,9 @@ Partial Friend Class PR_W3c_23
         Me.Text = Me.Text & " - " & g_Year.ToString & " Version"
         Select Case g_Year
             Case 2023
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.Resources.fw3c_23.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.Resources.fw3c_23
             Case 2024, 2025
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.Resources.fw3c_24.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.Resources.fw3c_24
         End Select
 
         TextBox9.Text = g_Year.ToString

@@ -42,7 +42,7 @@ Partial Friend Class PR_W3c_24
         Me.VisualStyle = g_ProgramVisualStyle
         Me.Text = Me.Text & StringTable.GetString(896384) & g_Year.ToString & StringTable.GetString(896392)
 
-        C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.fw3c_24.GetHbitmap())
+        C1PictureBox1.BackgroundImage = My.Resources.fw3c_24
         TextBox9.Text = g_Year.ToString
         'Retrieve Infomation
         RetrieveInfomation_W3c()
@@ -101,7 +101,7 @@ Partial Friend Class PR_W3c_24
         Dim col_Ratio As Decimal = 0.725D
 
         ' Loaded on every call but drawn only for the copy with the form image.
-        Dim l_imgAs4 As Image = Image.FromHbitmap(My.Resources.fw3c_24.GetHbitmap())
+        Dim l_imgAs4 As Image = My.Resources.fw3c_24
 
         ''GET THE LEFT AND TOP MARGIN AFTER CALIBRATION
         GetAdjustFormInformation(StringTable.GetString(896598), l_intLeftMargin, l_intTopMargin)

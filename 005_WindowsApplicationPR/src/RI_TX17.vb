@@ -43,13 +43,13 @@ Friend Class RI_TX17
 
         '-- Load form
         If g_Year = 2021 Then
-            C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.Resources.RI_TX17_21.GetHbitmap)
+            C1PictureBox1.BackgroundImage = My.Resources.Resources.RI_TX17_21
         End If
         If g_Year = 2022 Then
-            C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.Resources.RI_TX17_22.GetHbitmap)
+            C1PictureBox1.BackgroundImage = My.Resources.Resources.RI_TX17_22
         End If
         If g_Year = 2023 Then
-            C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.Resources.RI_TX17_23.GetHbitmap)
+            C1PictureBox1.BackgroundImage = My.Resources.Resources.RI_TX17_23
         End If
 
         TextBox5.Text = "Quarter " & strQuarter
@@ -158,13 +158,13 @@ Friend Class RI_TX17
 
             Dim imgPrint As System.Drawing.Image = Nothing
             If g_Year = 2021 Then
-                imgPrint = Image.FromHbitmap(My.Resources.RI_TX17_21.GetHbitmap)
+                imgPrint = My.Resources.RI_TX17_21
             End If
             If g_Year = 2022 Then
-                imgPrint = Image.FromHbitmap(My.Resources.RI_TX17_22.GetHbitmap)
+                imgPrint = My.Resources.RI_TX17_22
             End If
             If g_Year = 2023 Then
-                imgPrint = Image.FromHbitmap(My.Resources.RI_TX17_23.GetHbitmap)
+                imgPrint = My.Resources.RI_TX17_23
             End If
             C1PdfDocument1.DrawImage(imgPrint, C1PdfDocument1.PageRectangle)
 

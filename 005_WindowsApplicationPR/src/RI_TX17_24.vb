@@ -48,9 +48,9 @@ Partial Friend Class RI_TX17_24
         ' picks its image by the same years, so a new year needs both lists updated.
         Select Case g_Year
             Case 2025
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.RI_TX17_25.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.RI_TX17_25
             Case 2024
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.RI_TX17_24.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.RI_TX17_24
 
             Case Else
                 Me.Close()
@@ -201,9 +201,9 @@ Partial Friend Class RI_TX17_24
             Dim ImageBackground As Image = Nothing
             Select Case g_Year
                 Case 2024
-                    ImageBackground = Image.FromHbitmap(My.Resources.RI_TX17_24.GetHbitmap())
+                    ImageBackground = My.Resources.RI_TX17_24
                 Case 2025
-                    ImageBackground = Image.FromHbitmap(My.Resources.RI_TX17_25.GetHbitmap())
+                    ImageBackground = My.Resources.RI_TX17_25
             End Select
             ' Drawn first so the text drawn after it sits on top of the form image.
             Me.C1PdfDocument1.DrawImage(ImageBackground, Me.C1PdfDocument1.PageRectangle)

@@ -59,9 +59,9 @@ Partial Class RI_TX17_25
         ' designer.
         Select Case CInt(g_Year)
             Case 2026
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.RI_TX17_26.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.RI_TX17_26
             Case 2025
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.RI_TX17_25.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.RI_TX17_25
         End Select
 
         TextBox6.Text = Format(dtmDueDate, "MM/dd/yyyy")
@@ -191,9 +191,9 @@ Partial Class RI_TX17_25
             Dim PrintImage As Image = Nothing
             Select Case CInt(g_Year)
                 Case 2026
-                    PrintImage = Image.FromHbitmap(My.Resources.RI_TX17_26.GetHbitmap)
+                    PrintImage = My.Resources.RI_TX17_26
                 Case 2025
-                    PrintImage = Image.FromHbitmap(My.Resources.RI_TX17_25.GetHbitmap)
+                    PrintImage = My.Resources.RI_TX17_25
             End Select
 
             C1PdfDocument1.DrawImage(PrintImage, C1PdfDocument1.PageRectangle)
@@ -369,7 +369,7 @@ Partial Class RI_TX17_25
             ' Print out background picture
             If C1PictureBox1.Bounds.Location.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
-            Dim PrintImage As Image = Image.FromHbitmap(My.Resources.RI_Add_TX17_25.GetHbitmap)
+            Dim PrintImage As Image = My.Resources.RI_Add_TX17_25
 
             C1PdfDocument1.NewPage()
 
@@ -427,7 +427,7 @@ Partial Class RI_TX17_25
                     C1PdfDocument1.DrawString(FormatNumber(decTotalTaxableWages, 2), fntNormalText, Brushes.Black, rectf, sf)
 
                     C1PdfDocument1.NewPage()
-                    PrintImage = Image.FromHbitmap(My.Resources.RI_Add_TX17_25.GetHbitmap)
+                    PrintImage = My.Resources.RI_Add_TX17_25
                     C1PdfDocument1.DrawImage(PrintImage, C1PdfDocument1.PageRectangle)
 
                     sf.LineAlignment = Drawing.StringAlignment.Center

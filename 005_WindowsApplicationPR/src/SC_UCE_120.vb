@@ -208,7 +208,7 @@ Class SC_UCE_120
             'Add Image to pdf file
 
             Dim FormImage As Image = Nothing
-            FormImage = Image.FromHbitmap(My.Resources.SC_UCE_120_101.GetHbitmap)
+            FormImage = My.Resources.SC_UCE_120_101
 
             ' The form image is stretched over the whole page, so all text is drawn on top of it.
             C1PdfDocument1.DrawImage(FormImage, C1PdfDocument1.PageRectangle)

@@ -85,7 +85,7 @@ Partial Class SC_UCE_120A
         Dim Total As Decimal = 0
         Try
             Dim image1 As Image = Nothing
-            image1 = Bitmap.FromHbitmap(My.Resources.SC_UCE_120A.GetHbitmap())
+            image1 = My.Resources.SC_UCE_120A
             'draw background for the whole page
             C1PdfDocument1.DrawImage(image1, C1PdfDocument1.PageRectangle)
             StringFormat1.LineAlignment = StringAlignment.Center

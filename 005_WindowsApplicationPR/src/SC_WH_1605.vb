@@ -145,7 +145,7 @@ Partial Class SC_WH_1605
             Dim ic As Image = Nothing
 
             ' Load the VB image
-            ic = Image.FromHbitmap(My.Resources.SC_WH_1605.GetHbitmap())
+            ic = My.Resources.SC_WH_1605
 
             ' Paint and resize image to page size
             C1PdfDocument1.DrawImage(ic, C1PdfDocument1.PageRectangle)

@@ -187,7 +187,7 @@ Class SC_WH_1606
 
             ' The scanned form is stretched over the whole page first, so every value drawn
             ' afterwards lands on top of it.
-            ImageeR = Image.FromHbitmap(My.Resources.SC_WH_1606.GetHbitmap)
+            ImageeR = My.Resources.SC_WH_1606
             C1PdfDocument1.DrawImage(ImageeR, C1PdfDocument1.PageRectangle)
 
             ' Each value gets a band 25 high that starts at the box's scaled top. The text is

@@ -172,7 +172,7 @@ Class SD_21
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim p_img As Image = Image.FromHbitmap(My.Resources.SD_21.GetHbitmap())
+            Dim p_img As Image = My.Resources.SD_21
             ' The scan is stretched over the whole page rectangle. Every position below depends on
             ' that, so changing the image size or page size moves all printed text.
             C1PdfDocument1.DrawImage(p_img, C1PdfDocument1.PageRectangle)
@@ -429,7 +429,7 @@ Class SD_21
                 ' The new page must exist before its background is drawn, or the image would
                 ' overprint page 1.
                 C1PdfDocument1.NewPage()
-                Dim p_img2 As Image = Image.FromHbitmap(My.Resources.SD_21A.GetHbitmap())
+                Dim p_img2 As Image = My.Resources.SD_21A
                 C1PdfDocument1.DrawImage(p_img2, C1PdfDocument1.PageRectangle)
 
                 sf.LineAlignment = StringAlignment.Center

@@ -134,7 +134,7 @@ Friend Class UT_33H
             End If
 
             '-- Print Background Image
-            Dim img As Image = Bitmap.FromHbitmap(My.Resources.UT_33H.GetHbitmap)
+            Dim img As Image = My.Resources.UT_33H
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             form.LineAlignment = StringAlignment.Center

@@ -68,7 +68,7 @@ Friend Class VA_15
         drawRectF = C1PdfDocument1.PageRectangle
         Dim myFormat As New StringFormat()
         Dim imgReport As Image
-        imgReport = Image.FromHbitmap(My.Resources.VA_15.GetHbitmap)
+        imgReport = My.Resources.VA_15
         Try
             Try
                 ' The scanned page is stretched over the whole PDF page, so text lines up only

@@ -65,7 +65,7 @@ Friend Class VA_16
         Me.C1PdfDocument1.Clear()
 
         Try
-            image = System.Drawing.Image.FromHbitmap(My.Resources.VA_16.GetHbitmap)
+            image = My.Resources.VA_16
             C1PdfDocument1.DrawImage(image, C1PdfDocument1.PageRectangle)
 
             sf.LineAlignment = StringAlignment.Center

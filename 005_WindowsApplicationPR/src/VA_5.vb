@@ -136,9 +136,9 @@ Friend Class VA_5
             ' The form image must match the selection type: monthly for items 0-11, quarterly
             ' otherwise.
             If ComboBox1.SelectedIndex < 12 Then
-                imLoadImage = Bitmap.FromHbitmap(My.Resources.VA_5M.GetHbitmap())
+                imLoadImage = My.Resources.VA_5M
             Else
-                imLoadImage = Bitmap.FromHbitmap(My.Resources.VA_5Q.GetHbitmap())
+                imLoadImage = My.Resources.VA_5Q
             End If
             C1PdfDocument1.DrawImage(imLoadImage, C1PdfDocument1.PageRectangle)
 

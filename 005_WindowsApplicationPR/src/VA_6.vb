@@ -150,7 +150,7 @@ Friend Class VA_6
         C1PdfDocument1.Clear()
         Dim _Rectangle As RectangleF = C1PdfDocument1.PageRectangle 'Get size of the PDF file
         Dim format As New StringFormat
-        Dim LoadImage As Image = Image.FromHbitmap(My.Resources.VA_6.GetHbitmap)
+        Dim LoadImage As Image = My.Resources.VA_6
         Try
 
             ' The image is stretched to the full page and drawn before any text, so the text lies

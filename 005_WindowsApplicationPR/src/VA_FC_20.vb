@@ -116,7 +116,7 @@ Friend Class VA_FC_20
         BaseYratio = 0.71
         Dim R As RectangleF = Me.C1PdfDocument1.PageRectangle
         Dim StringFormat As New StringFormat
-        Dim m_Image = Image.FromHbitmap(My.Resources.VA_FC21_20.GetHbitmap)
+        Dim m_Image = My.Resources.VA_FC21_20
         Try
             ' The form image goes down first so the text is drawn on top of it.
             Me.C1PdfDocument1.DrawImage(m_Image, Me.C1PdfDocument1.PageRectangle)

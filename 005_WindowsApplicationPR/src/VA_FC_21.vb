@@ -106,7 +106,7 @@ Friend Class VA_FC_21
         SF = New StringFormat
         'mở file ảnh làm giấy In
 
-        imgPicture = System.Drawing.Image.FromHbitmap(My.Resources.VA_FC21_21_1.GetHbitmap)
+        imgPicture = My.Resources.VA_FC21_21_1
         Try
             ' in giấy In 1
             C1PdfDocument1.DrawImage(imgPicture, C1PdfDocument1.PageRectangle)
@@ -248,7 +248,7 @@ Friend Class VA_FC_21
         SF = New StringFormat
         'mở file ảnh làm giấy In
 
-        imgPicture = System.Drawing.Image.FromHbitmap(My.Resources.VA_FC21_21_1.GetHbitmap)
+        imgPicture = My.Resources.VA_FC21_21_1
         Try
             ' in giấy In 1
             C1PdfDocument1.DrawImage(imgPicture, C1PdfDocument1.PageRectangle)
@@ -345,7 +345,7 @@ Friend Class VA_FC_21
             C1PdfDocument1.NewPage()
             ' in giấy In 2
             _j = 0
-            imgPicture = System.Drawing.Image.FromHbitmap(My.Resources.VA_FC21_21_2.GetHbitmap)
+            imgPicture = My.Resources.VA_FC21_21_2
             C1PdfDocument1.DrawImage(imgPicture, C1PdfDocument1.PageRectangle)
             SF.LineAlignment = StringAlignment.Center
             SF.Alignment = StringAlignment.Near

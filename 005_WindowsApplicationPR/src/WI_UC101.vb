@@ -155,7 +155,7 @@ Friend Class WI_UC101
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
             ' The form image is stretched over the whole page and the values are drawn on top.
-            Dim _img1 As System.Drawing.Image = System.Drawing.Image.FromHbitmap(My.Resources.UCT_101.GetHbitmap())
+            Dim _img1 As System.Drawing.Image = My.Resources.UCT_101
             C1PdfDocument1.DrawImage(_img1, C1PdfDocument1.PageRectangle)
 
             _fmt.LineAlignment = StringAlignment.Center
@@ -261,7 +261,7 @@ Friend Class WI_UC101
                 End If
                 ' Insert At Second Page
                 C1PdfDocument1.NewPage()
-                Dim _img2 As System.Drawing.Image = System.Drawing.Image.FromHbitmap(My.Resources.UC_7823.GetHbitmap())
+                Dim _img2 As System.Drawing.Image = My.Resources.UC_7823
                 C1PdfDocument1.DrawImage(_img2, C1PdfDocument1.PageRectangle)
 
                 _fmt.LineAlignment = StringAlignment.Center

@@ -132,7 +132,7 @@ Friend Class WI_WT_7
 
             ' The page background is the same form image the screen shows, stretched over the
             ' whole page rectangle, so text positions line up with it.
-            imgPrintImage = Image.FromHbitmap(My.Resources.WT_7.GetHbitmap)
+            imgPrintImage = My.Resources.WT_7
             C1PdfDocument1.DrawImage(imgPrintImage, C1PdfDocument1.PageRectangle)
             sf = New StringFormat()
             sf.LineAlignment = StringAlignment.Center
