@@ -98,11 +98,11 @@ Partial Friend Class Form_1096_20
             ' The year offset picks the background: 2020 gives 0, 2021 gives 1 and 2022 gives 2.
             ' Any other year keeps the 2020 image set by the designer.
             Case 2
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_22.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_22
             Case 1
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_21.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_21
             Case 0
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_20.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_20
         End Select
 
         'Retrieve infor from company 
@@ -403,11 +403,11 @@ Partial Friend Class Form_1096_20
             ' This uses the same year mapping as on load. For a year outside 2020 to 2022,
             ' formImage stays Nothing.
             Case 2
-                formImage = Image.FromHbitmap(My.Resources.f1096_r_22.GetHbitmap)
+                formImage = My.Resources.f1096_r_22
             Case 1
-                formImage = Image.FromHbitmap(My.Resources.f1096_r_21.GetHbitmap)
+                formImage = My.Resources.f1096_r_21
             Case 0
-                formImage = Image.FromHbitmap(My.Resources.f1096_r_20.GetHbitmap)
+                formImage = My.Resources.f1096_r_20
         End Select
 
         rectf = C1PdfDocument1.PageRectangle

@@ -75,11 +75,11 @@ Partial Class Form_1096_23
         ' in the designer.
         Select Case g_strYear - 2023
             Case 2
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_25.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_25
             Case 1
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_24.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_24
             Case 0
-                C1PictureBox1.BackgroundImage = Image.FromHbitmap(My.Resources.f1096_23.GetHbitmap())
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_23
         End Select
 
         ' Values are read by integer key, so these positions must match what
@@ -356,11 +356,11 @@ Partial Class Form_1096_23
         Dim pic As Image = Nothing
         Select Case g_strYear - 2023
             Case 2
-                pic = Image.FromHbitmap(My.Resources.f1096_r_25.GetHbitmap())
+                pic = My.Resources.f1096_r_25
             Case 1
-                pic = Image.FromHbitmap(My.Resources.f1096_r_24.GetHbitmap())
+                pic = My.Resources.f1096_r_24
             Case 0
-                pic = Image.FromHbitmap(My.Resources.f1096_r_23.GetHbitmap())
+                pic = My.Resources.f1096_r_23
         End Select
 
         Dim IncX As Integer = 0

@@ -113,7 +113,7 @@ Friend Class Form_1096_26
         ' Only 2026 replaces the background. Any other year keeps the image set in the designer.
         Select Case g_strYear
             Case 2026
-                C1PictureBox1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.f1096_26.GetHbitmap)
+                C1PictureBox1.BackgroundImage = My.Resources.f1096_26
         End Select
 
         Dim strStreet As String = String.Empty

@@ -236,21 +236,21 @@ Friend Class Form_1098
             ' it hidden, and any other year keeps the designer image.
             Case 2025, 2026
 
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098_25.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098_25
                 TextBox1.Visible = True
                 TextBox1.Text = g_strYear
 
             Case 2024, 2023, 2022
 
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098_22.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098_22
                 TextBox1.Visible = True
                 TextBox1.Text = g_strYear
 
             Case 2021
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098_21.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098_21
 
             Case 2020
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098_20.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098_20
 
         End Select
 

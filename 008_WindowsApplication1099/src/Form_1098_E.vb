@@ -143,17 +143,17 @@ Friend Class Form_1098_E
         ' Years not listed keep the image set in the designer.
         Select Case g_strYear
             Case 2025
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_25.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098e_25
             Case 2024
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_24.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098e_24
             Case 2023
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_23.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098e_23
             Case 2022
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_22.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098e_22
             Case 2021
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_21.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098e_21
             Case 2020
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_20.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098e_20
         End Select
 
         ' This must run before RetrieveInfomation, which sets cmbBoxNumber.Text and SelectedIndex

@@ -149,7 +149,7 @@ Friend Class Form_1098_E_26
             Case 2026
                 ' Only for 2026 is the designer image replaced by a fresh copy; other years keep
                 ' the designer image.
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098e_26.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098e_26
         End Select
         ' Load in the box number
         Call Get1099BoxNumberList(cmbBoxNumber, g_My1099Form)

@@ -281,39 +281,39 @@ Friend Class Form_1098_T
 
             Case 2025
 
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098t_25.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098t_25
                 Me.txtField2.Visible = False
                 Me.txtField2.Text = ""
 
                 Me.CheckBox1.Visible = False
             Case 2024
 
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098t_24.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098t_24
                 Me.txtField2.Visible = False
                 Me.txtField2.Text = ""
 
                 Me.CheckBox1.Visible = False
             Case 2023
 
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098t_23.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098t_23
                 Me.txtField2.Visible = False
                 Me.txtField2.Text = ""
 
                 Me.CheckBox1.Visible = False
             Case 2022
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098t_22.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098t_22
                 Me.txtField2.Visible = False
                 Me.txtField2.Text = ""
 
                 Me.CheckBox1.Visible = False
             Case 2021
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098t_21.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098t_21
                 Me.txtField2.Visible = False
                 Me.txtField2.Text = ""
 
                 Me.CheckBox1.Visible = False
             Case 2020
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1098t_20.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098t_20
                 Me.txtField2.Visible = False
                 Me.txtField2.Text = ""
 

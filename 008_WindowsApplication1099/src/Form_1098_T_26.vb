@@ -176,7 +176,7 @@ Friend Class Form_1098_T_26
         Me.VisualStyle = g_ProgramVisualStyle
         Select Case g_strYear
             Case 2026
-                Me.SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1098t_26.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1098t_26
         End Select
         ' The box list must be filled before RetrieveInfomation, which selects an item in it.
         Call Get1099BoxNumberList(cmbBoxNumber, g_My1099Form)

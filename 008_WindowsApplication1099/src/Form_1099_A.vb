@@ -158,21 +158,21 @@ Friend Class Form_1099_A
         Select Case g_strYear
 
             Case 2025, 2026
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099a_25.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099a_25
                 TextBox1.Visible = True
                 TextBox1.Text = g_strYear
 
             Case 2022, 2023, 2024
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099a_22.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099a_22
                 TextBox1.Visible = True
                 ' Only the last two digits are shown here, e.g. "2023" becomes "23".
                 TextBox1.Text = Mid(g_strYear, 3)
 
             Case 2021
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099a_21.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099a_21
 
             Case 2020
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099a_20.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099a_20
 
         End Select
 

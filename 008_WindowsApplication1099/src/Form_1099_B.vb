@@ -307,17 +307,17 @@ Partial Class Form_1099_B
         Select Case g_strYear
             Case 2025
                 ' Years not listed here keep the designer's f1099b_20 image.
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.Resources.f1099b_25.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.Resources.f1099b_25
             Case 2024
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.Resources.f1099b_24.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.Resources.f1099b_24
             Case 2023
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.Resources.f1099b_23.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.Resources.f1099b_23
             Case 2022
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.Resources.f1099b_22.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.Resources.f1099b_22
             Case 2021
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.Resources.f1099b_21.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.Resources.f1099b_21
             Case 2020
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.Resources.f1099b_20.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.Resources.f1099b_20
         End Select
         ' Must run before RetrieveInfomation. Setting cmbBoxNumber.Text and SelectedIndex 0 there
         ' both need the list already filled.

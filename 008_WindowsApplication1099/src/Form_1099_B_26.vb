@@ -307,7 +307,7 @@ Partial Class Form_1099_B_26
             Case 2026
                 ' Only 2026 swaps in this image; other years keep the background set in the
                 ' designer.
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.F1099b_26.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.F1099b_26
         End Select
         ' This must run before RetrieveInfomation, which selects from this list by text or by
         ' index 0.

@@ -172,18 +172,18 @@ Class Form_1099_C
         ' Years outside 2020 to 2026 keep the designer image, and TextBox1 stays hidden.
         Select Case g_strYear
             Case 2025, 2026
-                Me.SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099c_25.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099c_25
                 Me.TextBox1.Visible = True
                 Me.TextBox1.Text = g_strYear
             Case 2022 To 2024
-                Me.SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099c_22.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099c_22
                 Me.TextBox1.Visible = True
                 ' The 2022 to 2024 image takes two digits, so "2023" shows as "23".
                 Me.TextBox1.Text = Mid(g_strYear, 3)
             Case 2021
-                Me.SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099c_21.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099c_21
             Case 2020
-                Me.SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099c_20.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099c_20
         End Select
 
         ' The box list must be filled before RetrieveInfomation sets cmbBoxNumber.Text or

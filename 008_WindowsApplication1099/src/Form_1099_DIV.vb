@@ -260,18 +260,18 @@ Friend Class Form_1099_DIV
             ' TextBox1, and 2022 and 2023 show the last two digits, so "2023" shows as "23". 2020
             ' and 2021 leave TextBox1 hidden. Any other year keeps the designer image f1099div_24.
             Case 2024, 2025, 2026
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099div_24.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099div_24
                 TextBox1.Visible = True
                 TextBox1.Text = g_strYear
             Case 2022, 2023
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099div_22.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099div_22
                 TextBox1.Visible = True
                 TextBox1.Text = Mid(g_strYear, 3)
             Case 2021
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099div_21.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099div_21
 
             Case 2020
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099div_20.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099div_20
         End Select
 
         ' The list must be filled before RetrieveInfomation. In a DropDownList, setting Text only

@@ -248,17 +248,17 @@ Friend Class Form_1099_INT
         ' becomes "23". Any other year keeps the designer image and the hidden year box.
         Select Case g_strYear
             Case 2024, 2025, 2026
-                SplitContainer1.Panel1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.f1099int_24.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099int_24
                 TextBox1.Visible = True
                 TextBox1.Text = g_strYear
             Case 2022, 2023
-                SplitContainer1.Panel1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.f1099int_22.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099int_22
                 TextBox1.Visible = True
                 TextBox1.Text = Mid(g_strYear, 3)
             Case 2021
-                SplitContainer1.Panel1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.f1099int_21.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099int_21
             Case 2020
-                SplitContainer1.Panel1.BackgroundImage = Bitmap.FromHbitmap(My.Resources.f1099int_20.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099int_20
         End Select
 
         ' The combo must be filled before RetrieveInfomation sets its text or its index.

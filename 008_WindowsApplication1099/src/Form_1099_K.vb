@@ -233,18 +233,18 @@ Class Form_1099_K
             ' are shown, e.g. Mid("2023", 3) = "23". Any other year keeps the designer's image and
             ' leaves TextBox3 hidden.
             Case 2024, 2025
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099k_24.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099k_24
                 Me.TextBox3.Visible = True
                 Me.TextBox3.Text = g_strYear
             Case 2022, 2023
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099k_22.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099k_22
                 Me.TextBox3.Visible = True
                 Me.TextBox3.Text = Mid(g_strYear, 3)
 
             Case 2021
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099k_21.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099k_21
             Case 2020
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099k_20.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099k_20
         End Select
 
         ' The list must be filled before RetrieveInfomation runs. With DropDownList, setting Text

@@ -249,7 +249,7 @@ Friend Class Form_1099_K_26
         ' keep the designer image.
         Select Case g_strYear
             Case 2026
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099k_26.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099k_26
                 TextBox3.Visible = True
                 TextBox3.Text = g_strYear
         End Select

@@ -292,17 +292,17 @@ Friend Class Form_1099_MISC_20
             Case 2022
 
                 TextBox1.Visible = True
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099msc_22.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099msc_22
                 TextBox2.Visible = True
                 ' Mid from position 3 keeps the last two digits, so "2022" shows as "22".
                 TextBox2.Text = Mid(g_strYear, 3)
             Case 2021
 
                 TextBox1.Visible = True
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099msc_21.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099msc_21
             Case 2020
 
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099msc_20.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099msc_20
 
         End Select
 

@@ -238,7 +238,7 @@ Partial Class Form_1099_MISC_22
         Select Case g_strYear
             Case 2022, 2023
                 ' For other years the designer's background image stays in place.
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_22.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099msc_22
 
         End Select
         ' The box list must be filled before RetrieveInfomation. On a DropDownList, setting Text

@@ -304,9 +304,9 @@ Friend Class Form_1099_MISC_24
                 ' Box 13 is not entered from 2025 on. The save routines store Field14 as "" for
                 ' those years.
                 txtField13.Visible = False
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099msc_25.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099msc_25
             Case 2024
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099msc_24.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099msc_24
         End Select
         ' The box list must be filled before RetrieveInfomation. With DropDownList, setting
         ' cmbBoxNumber.Text selects only an item that is already in the list.

@@ -246,7 +246,7 @@ Friend Class Form_1099_MISC_26
             Case 2026
                 ' For 2026 the background is rebuilt from the resource bitmap, and other years
                 ' keep the image set in the designer.
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(Global.WindowsApplication_1099.My.Resources.Resources.f1099msc_26.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = Global.WindowsApplication_1099.My.Resources.Resources.f1099msc_26
         End Select
         ' The list is filled before RetrieveInfomation runs. In a DropDownList, setting Text only
         ' selects an item that already exists.

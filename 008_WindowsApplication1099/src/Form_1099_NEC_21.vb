@@ -196,19 +196,19 @@ Partial Class Form_1099_NEC_21
 
         Select Case g_strYear
             Case 2021 ' no box 3
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_21.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_21
             Case 2022, 2023 'no box 3
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_22.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_22
                 Me.TextBox1.Visible = True
                 ' 2022 and 2023 show only the last two digits, so "2023" shows "23". Years not
                 ' listed keep the designer image and the hidden TextBox1.
                 Me.TextBox1.Text = Mid(g_strYear, 3)
             Case 2024 'no box 3
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_24.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_24
                 Me.TextBox1.Visible = True
                 Me.TextBox1.Text = g_strYear
             Case 2025, 2026
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099nec_25.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_25
                 Me.TextBox1.Visible = True
                 Me.TextBox1.Text = g_strYear
                 Me.txtField3.Visible = True

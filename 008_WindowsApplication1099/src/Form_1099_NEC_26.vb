@@ -254,7 +254,7 @@ Partial Class Form_1099_NEC_26
 
         Select Case g_strYear
             Case 2026
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099nec_26.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099nec_26
                 TextBox1.Text = g_strYear
 
 

@@ -228,11 +228,11 @@ Partial Class Form_1099_OID
         ' Years outside 2020 to 2026 keep the designer image and leave TextBox1 hidden.
         Select Case g_strYear
             Case 2024 To 2026
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099oid_24.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099oid_24
                 TextBox1.Visible = True
                 TextBox1.Text = g_strYear
             Case 2020 To 2023
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099oid_23.GetHbitmap)
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099oid_23
                 TextBox1.Visible = True
                 ' The older form prints only the last two digits, so "2022" shows as "22".
                 TextBox1.Text = Mid(g_strYear, 3, 2)

@@ -186,19 +186,19 @@ Friend Class Form_1099_PATR
         ' stays hidden; 2024 shows "24".
         Select Case g_strYear
             Case 2025, 2026
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_25.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_25
                 TextBox1.Visible = True
                 TextBox1.Text = g_strYear
             Case 2023, 2024
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_23.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_23
                 TextBox1.Visible = True
                 TextBox1.Text = Mid(g_strYear, 3, 2)
             Case 2022
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_22.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_22
             Case 2021
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_21.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_21
             Case 2020
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_20.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = Global.WindowsApplication_1099.My.Resources.Resources.f1099ptr_20
         End Select
 
         ' The list must be filled before RetrieveInfomation, which selects from it by text or by

@@ -194,7 +194,7 @@ Friend Class Form_1099_Q
         Select Case g_strYear
             Case 2020, 2021, 2022, 2023, 2024
                 ' Years outside 2020 to 2024 keep the designer background.
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099q_24.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099q_24
         End Select
 
         Get1099BoxNumberList(cmbBoxNumber, g_My1099Form)

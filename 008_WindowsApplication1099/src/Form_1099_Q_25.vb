@@ -238,7 +238,7 @@ Friend Class Form_1099_Q_25
         Select Case g_strYear
             ' Other years keep the image set in the designer.
             Case 2025, 2026
-                SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099q_25.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099q_25
 
         End Select
 

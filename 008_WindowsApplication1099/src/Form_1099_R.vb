@@ -252,17 +252,17 @@ Partial Friend Class Form_1099_R
         ' Years outside 2020 to 2025 keep the 2020 image set in the designer.
         Select Case g_strYear
             Case 2025
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099r_25.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099r_25
             Case 2024
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099r_24.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099r_24
             Case 2023
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099r_23.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099r_23
             Case 2022
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099r_22.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099r_22
             Case 2021
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099r_21.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099r_21
             Case 2020
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099r_20.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099r_20
         End Select
         ' Must run before RetrieveInfomation, which sets the box number text and may select index
         ' 0; both need the list items in place.

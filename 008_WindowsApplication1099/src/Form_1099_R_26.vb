@@ -270,7 +270,7 @@ Partial Class Form_1099_R_26
             Case 2026
                 ' Only 2026 replaces the background. Any other year keeps the image set in the
                 ' designer.
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099r_26.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099r_26
         End Select
 
         ' Must run before RetrieveInfomation. The combo is DropDownList, so setting its Text only

@@ -145,15 +145,15 @@ Friend Class Form_1099_S
         ' hidden.
         Select Case g_strYear
             Case 2025
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099s_25.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099s_25
                 TextBox1.Visible = True : TextBox1.Text = g_strYear
             Case 2022 To 2024
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099s_22.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099s_22
                 TextBox1.Visible = True : TextBox1.Text = Mid(g_strYear, 3)
             Case 2021
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099s_21.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099s_21
             Case 2020
-                Me.SplitContainer1.Panel1.BackgroundImage = Image.FromHbitmap(My.Resources.f1099s_20.GetHbitmap())
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099s_20
         End Select
 
         ' The list must be filled before RetrieveInfomation, which selects an item by its text or

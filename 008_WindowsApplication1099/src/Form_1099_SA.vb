@@ -144,10 +144,10 @@ Friend Class Form_1099_SA
         ' leave TextBox1 empty.
         Select Case g_strYear
             Case 2025, 2026
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099sa_25.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099sa_25
                 TextBox1.Text = g_strYear
             Case 2020, 2021, 2022, 2023, 2024
-                SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099sa_24.GetHbitmap())
+                SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099sa_24
                 TextBox1.Text = Mid(g_strYear, 3, 2)
         End Select
         ' The list must be filled before RetrieveInfomation sets cmbBoxNumber.Text. A DropDownList

@@ -236,7 +236,7 @@ Partial Friend Class Form_1099_S_26
         ' Only 2026 reloads the background. Other years keep the image set in the designer.
         Select Case g_strYear
             Case 2026
-                Me.SplitContainer1.Panel1.BackgroundImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099s_26.GetHbitmap)
+                Me.SplitContainer1.Panel1.BackgroundImage = My.Resources.f1099s_26
         End Select
 
         ' The list must be filled before RetrieveInfomation, so the stored box number and the

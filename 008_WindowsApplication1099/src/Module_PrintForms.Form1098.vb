@@ -24,23 +24,23 @@ Partial Module Module_PrintForms
             Case "1B"
                 Select Case g_strYear
                     Case 2025, 2026
-                        l_image = System.Drawing.Image.FromHbitmap(My.Resources.f1098_b_25.GetHbitmap)
+                        l_image = My.Resources.f1098_b_25
                     Case 2022, 2023, 2024
-                        l_image = System.Drawing.Image.FromHbitmap(My.Resources.f1098_b_22.GetHbitmap)
+                        l_image = My.Resources.f1098_b_22
                     Case 2021
-                        l_image = System.Drawing.Image.FromHbitmap(My.Resources.f1098_b_21.GetHbitmap)
+                        l_image = My.Resources.f1098_b_21
                     Case 2020
-                        l_image = System.Drawing.Image.FromHbitmap(My.Resources.f1098_b_20.GetHbitmap)
+                        l_image = My.Resources.f1098_b_20
                 End Select
                 C1PdfDocument1.DrawImage(l_image, C1PdfDocument1.PageRectangle)
             Case "1C"
                 Select Case g_strYear
                     Case 2022, 2023, 2024
-                        l_image = System.Drawing.Image.FromHbitmap(My.Resources.f1098_c_22.GetHbitmap)
+                        l_image = My.Resources.f1098_c_22
                     Case 2021
-                        l_image = System.Drawing.Image.FromHbitmap(My.Resources.f1098_c_21.GetHbitmap)
+                        l_image = My.Resources.f1098_c_21
                     Case 2020
-                        l_image = System.Drawing.Image.FromHbitmap(My.Resources.f1098_c_20.GetHbitmap)
+                        l_image = My.Resources.f1098_c_20
                 End Select
                 C1PdfDocument1.DrawImage(l_image, C1PdfDocument1.PageRectangle)
                 dowork_1098 = True

@@ -20,29 +20,29 @@ Partial Module Module_PrintForms
         If Utility.g_My1099Copy = "Copy A" Then
             Select Case Utility.g_strYear
                 Case 2020
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_b_20.GetHbitmap())
+                    imgFace = My.Resources.f1098e_b_20
                 Case 2021
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_b_21.GetHbitmap())
+                    imgFace = My.Resources.f1098e_b_21
                 Case 2022
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_b_22.GetHbitmap())
+                    imgFace = My.Resources.f1098e_b_22
                 Case 2023
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_b_23.GetHbitmap())
+                    imgFace = My.Resources.f1098e_b_23
                 Case 2024
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_b_24.GetHbitmap())
+                    imgFace = My.Resources.f1098e_b_24
                 Case 2025
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_b_25.GetHbitmap())
+                    imgFace = My.Resources.f1098e_b_25
             End Select
             C1PdfDocument1.DrawImage(imgFace, C1PdfDocument1.PageRectangle)
         ElseIf Utility.g_My1099Copy = "Copy C" Then
             Select Case Utility.g_strYear
                 Case 2020
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_c_20.GetHbitmap())
+                    imgFace = My.Resources.f1098e_c_20
                 Case 2021
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_c_21.GetHbitmap())
+                    imgFace = My.Resources.f1098e_c_21
                 Case 2022
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_c_22.GetHbitmap())
+                    imgFace = My.Resources.f1098e_c_22
                 Case 2023
-                    imgFace = System.Drawing.Image.FromHbitmap(My.Resources.f1098e_c_23.GetHbitmap())
+                    imgFace = My.Resources.f1098e_c_23
             End Select
             C1PdfDocument1.DrawImage(imgFace, C1PdfDocument1.PageRectangle)
             blnCopy = True

@@ -27,30 +27,30 @@ Partial Module Module_PrintForms
         If g_My1099Copy = MSG(17788) Then
             Select Case g_strYear
                 Case 2025
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_b_25.GetHbitmap)
+                    backImage = My.Resources.f1098t_b_25
                 Case 2024
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_b_24.GetHbitmap)
+                    backImage = My.Resources.f1098t_b_24
                 Case 2023
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_b_23.GetHbitmap)
+                    backImage = My.Resources.f1098t_b_23
                 Case 2022
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_b_22.GetHbitmap)
+                    backImage = My.Resources.f1098t_b_22
                 Case 2021
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_b_21.GetHbitmap)
+                    backImage = My.Resources.f1098t_b_21
                 Case 2020
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_b_20.GetHbitmap)
+                    backImage = My.Resources.f1098t_b_20
             End Select
 
             C1PdfDocument1.DrawImage(backImage, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = MSG(17804) Then
             Select Case g_strYear
                 Case 2023
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_c_23.GetHbitmap)
+                    backImage = My.Resources.f1098t_c_23
                 Case 2022
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_c_22.GetHbitmap)
+                    backImage = My.Resources.f1098t_c_22
                 Case 2021
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_c_21.GetHbitmap)
+                    backImage = My.Resources.f1098t_c_21
                 Case 2020
-                    backImage = Image.FromHbitmap(My.Resources.f1098t_c_20.GetHbitmap)
+                    backImage = My.Resources.f1098t_c_20
             End Select
 
             C1PdfDocument1.DrawImage(backImage, C1PdfDocument1.PageRectangle)

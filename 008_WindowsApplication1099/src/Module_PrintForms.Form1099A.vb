@@ -34,23 +34,23 @@ Partial Module Module_PrintForms
         If g_My1099Copy = "1099A NA 20" Then
             Select Case g_strYear
                 Case 2025, 2026
-                    img = Image.FromHbitmap(My.Resources.f1099a_b_25.GetHbitmap())
+                    img = My.Resources.f1099a_b_25
                 Case 2022, 2023, 2024
-                    img = Image.FromHbitmap(My.Resources.f1099a_b_22.GetHbitmap())
+                    img = My.Resources.f1099a_b_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099a_b_21.GetHbitmap())
+                    img = My.Resources.f1099a_b_21
                 Case 2020
-                    img = Image.FromHbitmap(My.Resources.f1099a_b_20.GetHbitmap())
+                    img = My.Resources.f1099a_b_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = "1099A NA 18" Then
             Select Case g_strYear
                 Case 2022, 2023, 2024
-                    img = Image.FromHbitmap(My.Resources.f1099a_c_22.GetHbitmap())
+                    img = My.Resources.f1099a_c_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099a_c_21.GetHbitmap())
+                    img = My.Resources.f1099a_c_21
                 Case 2020
-                    img = Image.FromHbitmap(My.Resources.f1099a_c_20.GetHbitmap())
+                    img = My.Resources.f1099a_c_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             b_9495 = True

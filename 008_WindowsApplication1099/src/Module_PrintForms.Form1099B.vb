@@ -35,17 +35,17 @@ Partial Module Module_PrintForms
         If g_My1099Copy = "Blank" Then
             Select Case g_strYear
                 Case 2025
-                    img = Image.FromHbitmap(My.Resources.f1099b_b_25.GetHbitmap)
+                    img = My.Resources.f1099b_b_25
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources.f1099b_b_24.GetHbitmap)
+                    img = My.Resources.f1099b_b_24
                 Case 2023
-                    img = Image.FromHbitmap(My.Resources.f1099b_b_23.GetHbitmap)
+                    img = My.Resources.f1099b_b_23
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099b_b_22.GetHbitmap)
+                    img = My.Resources.f1099b_b_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099b_b_21.GetHbitmap)
+                    img = My.Resources.f1099b_b_21
                 Case 2020
-                    img = Image.FromHbitmap(My.Resources.f1099b_b_20.GetHbitmap)
+                    img = My.Resources.f1099b_b_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = "Copy B-For Recipient" Then
@@ -55,11 +55,11 @@ Partial Module Module_PrintForms
                 Case 2023
                     img = Nothing
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099b_c_22.GetHbitmap)
+                    img = My.Resources.f1099b_c_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099b_c_21.GetHbitmap)
+                    img = My.Resources.f1099b_c_21
                 Case 2020
-                    img = Image.FromHbitmap(My.Resources.f1099b_c_20.GetHbitmap)
+                    img = My.Resources.f1099b_c_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             offsetY = 396
@@ -68,17 +68,17 @@ Partial Module Module_PrintForms
         ElseIf g_My1099Copy = "Copy 1-State/City/Local" Then
             Select Case g_strYear
                 Case 2025
-                    img = Image.FromHbitmap(My.Resources.f1099b_1_25.GetHbitmap)
+                    img = My.Resources.f1099b_1_25
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources.f1099b_1_24.GetHbitmap)
+                    img = My.Resources.f1099b_1_24
                 Case 2023
-                    img = Image.FromHbitmap(My.Resources.f1099b_1_23.GetHbitmap)
+                    img = My.Resources.f1099b_1_23
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099b_1_22.GetHbitmap)
+                    img = My.Resources.f1099b_1_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099b_1_21.GetHbitmap)
+                    img = My.Resources.f1099b_1_21
                 Case 2020
-                    img = Image.FromHbitmap(My.Resources.f1099b_1_20.GetHbitmap)
+                    img = My.Resources.f1099b_1_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             offsetY = 396
@@ -86,17 +86,17 @@ Partial Module Module_PrintForms
         ElseIf g_My1099Copy = "Copy 2-Payer State" Then
             Select Case g_strYear
                 Case 2025
-                    img = Image.FromHbitmap(My.Resources.f1099b_2_25.GetHbitmap)
+                    img = My.Resources.f1099b_2_25
                 Case 2024
-                    img = Image.FromHbitmap(My.Resources.f1099b_2_24.GetHbitmap)
+                    img = My.Resources.f1099b_2_24
                 Case 2023
-                    img = Image.FromHbitmap(My.Resources.f1099b_2_23.GetHbitmap)
+                    img = My.Resources.f1099b_2_23
                 Case 2022
-                    img = Image.FromHbitmap(My.Resources.f1099b_2_22.GetHbitmap)
+                    img = My.Resources.f1099b_2_22
                 Case 2021
-                    img = Image.FromHbitmap(My.Resources.f1099b_2_21.GetHbitmap)
+                    img = My.Resources.f1099b_2_21
                 Case 2020
-                    img = Image.FromHbitmap(My.Resources.f1099b_2_20.GetHbitmap)
+                    img = My.Resources.f1099b_2_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             offsetY = 396

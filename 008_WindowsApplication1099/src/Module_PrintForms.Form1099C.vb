@@ -28,13 +28,13 @@ Partial Module Module_PrintForms
             Case "1-Recipient's Copy B"
                 Select Case Utility.g_strYear
                     Case 2025, 2026
-                        bitmap1 = Image.FromHbitmap(My.Resources.f1099c_b_25.GetHbitmap())
+                        bitmap1 = My.Resources.f1099c_b_25
                     Case 2022, 2023, 2024
-                        bitmap1 = Image.FromHbitmap(My.Resources.f1099c_b_22.GetHbitmap())
+                        bitmap1 = My.Resources.f1099c_b_22
                     Case 2021
-                        bitmap1 = Image.FromHbitmap(My.Resources.f1099c_b_21.GetHbitmap())
+                        bitmap1 = My.Resources.f1099c_b_21
                     Case 2020
-                        bitmap1 = Image.FromHbitmap(My.Resources.f1099c_b_20.GetHbitmap())
+                        bitmap1 = My.Resources.f1099c_b_20
                 End Select
                 ' This background is for the first page only. Later pages redraw it when they are
                 ' started inside the loop.
@@ -42,11 +42,11 @@ Partial Module Module_PrintForms
             Case "2-Recipient's Copy C"
                 Select Case Utility.g_strYear
                     Case 2022, 2023, 2024
-                        bitmap1 = Image.FromHbitmap(My.Resources.f1099c_c_22.GetHbitmap())
+                        bitmap1 = My.Resources.f1099c_c_22
                     Case 2021
-                        bitmap1 = Image.FromHbitmap(My.Resources.f1099c_c_21.GetHbitmap())
+                        bitmap1 = My.Resources.f1099c_c_21
                     Case 2020
-                        bitmap1 = Image.FromHbitmap(My.Resources.f1099c_c_20.GetHbitmap())
+                        bitmap1 = My.Resources.f1099c_c_20
                 End Select
                 C1PdfDocument1.DrawImage(bitmap1, C1PdfDocument1.PageRectangle)
                 bolIs2020RecipBlank = True

@@ -26,11 +26,11 @@ Partial Module Module_PrintForms
         If g_My1099Copy = "Form 1099-DIV" Then
             Select Case g_strYear
                 Case 2024, 2025, 2026
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_b_24.GetHbitmap())
+                    bmp = My.Resources.f1099div_b_24
                 Case 2022, 2023
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_b_22.GetHbitmap())
+                    bmp = My.Resources.f1099div_b_22
                 Case 2021
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_b_21.GetHbitmap())
+                    bmp = My.Resources.f1099div_b_21
             End Select
             ' This draws the image for the first page only; later pages get it again at the page
             ' break.
@@ -38,9 +38,9 @@ Partial Module Module_PrintForms
         ElseIf g_My1099Copy = "Form 1099-DIV     Copy C" Then
             Select Case g_strYear
                 Case 2022, 2023
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_c_22.GetHbitmap())
+                    bmp = My.Resources.f1099div_c_22
                 Case 2021
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_c_21.GetHbitmap())
+                    bmp = My.Resources.f1099div_c_21
             End Select
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
             ShowCheckBoxes = True
@@ -49,11 +49,11 @@ Partial Module Module_PrintForms
         ElseIf g_My1099Copy = "Form 1099-DIV     Copy 1" Then
             Select Case g_strYear
                 Case 2024, 2025, 2026
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_1_24.GetHbitmap())
+                    bmp = My.Resources.f1099div_1_24
                 Case 2022, 2023
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_1_22.GetHbitmap())
+                    bmp = My.Resources.f1099div_1_22
                 Case 2021
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_1_21.GetHbitmap())
+                    bmp = My.Resources.f1099div_1_21
             End Select
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
             ShowCheckBoxes = True
@@ -61,11 +61,11 @@ Partial Module Module_PrintForms
         ElseIf g_My1099Copy = "Form 1099-DIV     Copy 2" Then
             Select Case g_strYear
                 Case 2024, 2025, 2026
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_2_24.GetHbitmap())
+                    bmp = My.Resources.f1099div_2_24
                 Case 2022, 2023
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_2_22.GetHbitmap())
+                    bmp = My.Resources.f1099div_2_22
                 Case 2021
-                    bmp = System.Drawing.Image.FromHbitmap(My.Resources.f1099div_2_21.GetHbitmap())
+                    bmp = My.Resources.f1099div_2_21
             End Select
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
             ShowCheckBoxes = True

@@ -29,23 +29,23 @@ Partial Module Module_PrintForms
             Case "1099-INT-B"
                 Select Case g_strYear
                     Case 2024, 2025, 2026
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_b_24.GetHbitmap())
+                        newImage = My.Resources.f1099int_b_24
                     Case 2023, 2022
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_b_22.GetHbitmap())
+                        newImage = My.Resources.f1099int_b_22
                     Case 2021
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_b_21.GetHbitmap())
+                        newImage = My.Resources.f1099int_b_21
                     Case 2020
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_b_20.GetHbitmap())
+                        newImage = My.Resources.f1099int_b_20
                 End Select
                 C1PdfDocument1.DrawImage(newImage, C1PdfDocument1.PageRectangle)
             Case "1099-INT-C"
                 Select Case g_strYear
                     Case 2023, 2022
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_c_22.GetHbitmap())
+                        newImage = My.Resources.f1099int_c_22
                     Case 2021
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_c_21.GetHbitmap())
+                        newImage = My.Resources.f1099int_c_21
                     Case 2020
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_c_20.GetHbitmap())
+                        newImage = My.Resources.f1099int_c_20
                 End Select
                 C1PdfDocument1.DrawImage(newImage, C1PdfDocument1.PageRectangle)
                 bHave_copy_A = True
@@ -53,26 +53,26 @@ Partial Module Module_PrintForms
             Case "1099-INT-1"
                 Select Case g_strYear
                     Case 2024, 2025, 2026
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_1_24.GetHbitmap())
+                        newImage = My.Resources.f1099int_1_24
                     Case 2023, 2022
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_1_22.GetHbitmap())
+                        newImage = My.Resources.f1099int_1_22
                     Case 2021
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_1_21.GetHbitmap())
+                        newImage = My.Resources.f1099int_1_21
                     Case 2020
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_1_20.GetHbitmap())
+                        newImage = My.Resources.f1099int_1_20
                 End Select
                 C1PdfDocument1.DrawImage(newImage, C1PdfDocument1.PageRectangle)
                 bHave_copy_A = True
             Case "1099-INT-2"
                 Select Case g_strYear
                     Case 2024, 2025, 2026
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_2_24.GetHbitmap())
+                        newImage = My.Resources.f1099int_2_24
                     Case 2023, 2022
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_2_22.GetHbitmap())
+                        newImage = My.Resources.f1099int_2_22
                     Case 2021
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_2_21.GetHbitmap())
+                        newImage = My.Resources.f1099int_2_21
                     Case 2020
-                        newImage = System.Drawing.Image.FromHbitmap(My.Resources.f1099int_2_20.GetHbitmap())
+                        newImage = My.Resources.f1099int_2_20
                 End Select
                 C1PdfDocument1.DrawImage(newImage, C1PdfDocument1.PageRectangle)
             Case Else

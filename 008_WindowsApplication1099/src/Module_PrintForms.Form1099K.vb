@@ -31,13 +31,13 @@ Partial Module Module_PrintForms
             '2/10/2021
             Select Case g_strYear
                 Case 2024, 2025, 2026
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_b_24.GetHbitmap)
+                    bmp = My.Resources.f1099k_b_24
                 Case 2022, 2023
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_b_22.GetHbitmap)
+                    bmp = My.Resources.f1099k_b_22
                 Case 2021
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_b_21.GetHbitmap)
+                    bmp = My.Resources.f1099k_b_21
                 Case 2020
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_b_20.GetHbitmap)
+                    bmp = My.Resources.f1099k_b_20
             End Select
 
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
@@ -45,11 +45,11 @@ Partial Module Module_PrintForms
             '2/7/2020
             Select Case g_strYear
                 Case 2022, 2023
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_c_22.GetHbitmap)
+                    bmp = My.Resources.f1099k_c_22
                 Case 2021
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_c_21.GetHbitmap)
+                    bmp = My.Resources.f1099k_c_21
                 Case 2020
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_c_20.GetHbitmap)
+                    bmp = My.Resources.f1099k_c_20
             End Select
 
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
@@ -59,13 +59,13 @@ Partial Module Module_PrintForms
             '2/10/2021
             Select Case g_strYear
                 Case 2024, 2025, 2026
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_1_24.GetHbitmap)
+                    bmp = My.Resources.f1099k_1_24
                 Case 2022, 2023
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_1_22.GetHbitmap)
+                    bmp = My.Resources.f1099k_1_22
                 Case 2021
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_1_21.GetHbitmap)
+                    bmp = My.Resources.f1099k_1_21
                 Case 2020
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_1_20.GetHbitmap)
+                    bmp = My.Resources.f1099k_1_20
             End Select
 
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
@@ -74,13 +74,13 @@ Partial Module Module_PrintForms
             '2/10/2021
             Select Case g_strYear
                 Case 2024, 2025, 2026
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_2_24.GetHbitmap)
+                    bmp = My.Resources.f1099k_2_24
                 Case 2022, 2023
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_2_22.GetHbitmap)
+                    bmp = My.Resources.f1099k_2_22
                 Case 2021
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_2_21.GetHbitmap)
+                    bmp = My.Resources.f1099k_2_21
                 Case 2020
-                    bmp = Bitmap.FromHbitmap(My.Resources.f1099k_2_20.GetHbitmap)
+                    bmp = My.Resources.f1099k_2_20
             End Select
 
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)

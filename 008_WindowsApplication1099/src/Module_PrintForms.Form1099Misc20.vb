@@ -26,18 +26,18 @@ Partial Module Module_PrintForms
             Case eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14334)
                 Select Case Utility.g_strYear
                     Case 2021
-                        img = Image.FromHbitmap(My.Resources.f1099msc_b_21.GetHbitmap)
+                        img = My.Resources.f1099msc_b_21
                     Case 2020
-                        img = Image.FromHbitmap(My.Resources.f1099msc_b_20.GetHbitmap)
+                        img = My.Resources.f1099msc_b_20
                 End Select
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             Case eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14350)
                 Select Case Utility.g_strYear
                     Case 2021
-                        img = Image.FromHbitmap(My.Resources.f1099msc_c_21.GetHbitmap)
+                        img = My.Resources.f1099msc_c_21
                     Case 2020
-                        img = Image.FromHbitmap(My.Resources.f1099msc_c_20.GetHbitmap)
+                        img = My.Resources.f1099msc_c_20
                 End Select
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                 isDraw = True
@@ -45,9 +45,9 @@ Partial Module Module_PrintForms
             Case eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14366)
                 Select Case Utility.g_strYear
                     Case 2021
-                        img = Image.FromHbitmap(My.Resources.f1099msc_1_21.GetHbitmap)
+                        img = My.Resources.f1099msc_1_21
                     Case 2020
-                        img = Image.FromHbitmap(My.Resources.f1099msc_1_20.GetHbitmap)
+                        img = My.Resources.f1099msc_1_20
                 End Select
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                 isDraw = True
@@ -55,9 +55,9 @@ Partial Module Module_PrintForms
             Case eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(14382)
                 Select Case Utility.g_strYear
                     Case 2021
-                        img = Image.FromHbitmap(My.Resources.f1099msc_2_21.GetHbitmap)
+                        img = My.Resources.f1099msc_2_21
                     Case 2020
-                        img = Image.FromHbitmap(My.Resources.f1099msc_2_20.GetHbitmap)
+                        img = My.Resources.f1099msc_2_20
                 End Select
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 

@@ -33,17 +33,17 @@ Module Module_PrintForms
 
             Case "B-Single Rec Scan-DorlaNo" 'SrcB
                 If Utility.g_strYear = 2025 Then
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_25_b.GetHbitmap())
+                    img = My.Resources.f1099msc_25_b
                 Else
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_b_22.GetHbitmap())
+                    img = My.Resources.f1099msc_b_22
                 End If
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             Case "C-Original Single Rec-DorlaNo" 'SrcC
                 If Utility.g_strYear = 2022 Then
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_c_22.GetHbitmap())
+                    img = My.Resources.f1099msc_c_22
                 End If
-                img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_c_22.GetHbitmap())
+                img = My.Resources.f1099msc_c_22
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                 ' U10 turns on the first corrected mark. ReportCFlag turns on the copy label in
                 ' the footer.
@@ -52,24 +52,24 @@ Module Module_PrintForms
 
             Case "1-Copy 1 for State Tax Dept-FF" 'Src1
                 If Utility.g_strYear = 2025 Then
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_25_1.GetHbitmap())
+                    img = My.Resources.f1099msc_25_1
                 Else
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_1_22.GetHbitmap())
+                    img = My.Resources.f1099msc_1_22
                 End If
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                 U10 = True
 
             Case "2-Copy 2 for Recipients Federal Income Tax Return-FF" 'Src2
                 If Utility.g_strYear = 2025 Then
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_25_2.GetHbitmap())
+                    img = My.Resources.f1099msc_25_2
                 Else
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_2_22.GetHbitmap())
+                    img = My.Resources.f1099msc_2_22
                 End If
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             Case "vB-Single Rec Scan-Vista" 'SrcB-Vista
                 If Utility.g_strYear = 2025 Then
-                    img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_25_b.GetHbitmap())
+                    img = My.Resources.f1099msc_25_b
                 End If
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 

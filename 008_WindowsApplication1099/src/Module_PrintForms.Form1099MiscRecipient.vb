@@ -25,7 +25,7 @@ Partial Module Module_PrintForms
         Dim bERFilter_1099 As Boolean = False
         Dim bCorrectionFilter_1099 As Boolean = False
         If Utility.g_strYear = 2025 Then
-            img = System.Drawing.Image.FromHbitmap(My.Resources.f1099msc_b2_25.GetHbitmap())
+            img = My.Resources.f1099msc_b2_25
         End If
 
         C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)

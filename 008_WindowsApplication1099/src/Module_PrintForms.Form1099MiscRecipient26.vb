@@ -22,7 +22,7 @@ Partial Module Module_PrintForms
         Dim myImage As Image = Nothing
 
         If Utility.g_strYear = 2025 Then
-            myImage = Image.FromHbitmap(My.Resources.f1099msc_b2_25.GetHbitmap)
+            myImage = My.Resources.f1099msc_b2_25
         End If
 
         ' This background covers the first page before any row is read, so the document always has

@@ -25,19 +25,19 @@ Partial Module Module_PrintForms
         ' Each copy letter picks its own background image, which is drawn over the full page. Any
         ' other value gets no image and uses the plain layout.
         If g_My1099Copy = "A" Then
-            myImage = Image.FromHbitmap(My.Resources.f1099nec_b_20.GetHbitmap())
+            myImage = My.Resources.f1099nec_b_20
             C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = "B" Then
-            myImage = Image.FromHbitmap(My.Resources.f1099nec_c_20.GetHbitmap())
+            myImage = My.Resources.f1099nec_c_20
             C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
             UseFooter = True
             UseHeader = True
         ElseIf g_My1099Copy = "C" Then
-            myImage = Image.FromHbitmap(My.Resources.f1099nec_1_20.GetHbitmap())
+            myImage = My.Resources.f1099nec_1_20
             C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
             UseFooter = True
         ElseIf g_My1099Copy = "D" Then
-            myImage = Image.FromHbitmap(My.Resources.f1099nec_2_20.GetHbitmap())
+            myImage = My.Resources.f1099nec_2_20
             C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
         Else
             ' The plain layout starts 15 points higher, and its slots are 415 apart instead of

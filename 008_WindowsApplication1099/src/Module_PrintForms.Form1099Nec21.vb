@@ -31,21 +31,21 @@ Partial Module Module_PrintForms
         If g_My1099Copy = eHJNYN113(26840) Then
             Select Case g_strYear
                 Case 2021
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_b_21.GetHbitmap())
+                    my_image = My.Resources.f1099nec_b_21
                 Case 2022, 2023
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_b_22.GetHbitmap())
+                    my_image = My.Resources.f1099nec_b_22
                 Case 2024
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_b_24.GetHbitmap())
+                    my_image = My.Resources.f1099nec_b_24
                 Case 2025, 2026
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_b_25.GetHbitmap())
+                    my_image = My.Resources.f1099nec_b_25
             End Select
             C1PdfDocument1.DrawImage(my_image, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = eHJNYN113(26856) Then
             Select Case g_strYear
                 Case 2021
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_c_21.GetHbitmap())
+                    my_image = My.Resources.f1099nec_c_21
                 Case 2022, 2023
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_c_22.GetHbitmap())
+                    my_image = My.Resources.f1099nec_c_22
             End Select
             C1PdfDocument1.DrawImage(my_image, C1PdfDocument1.PageRectangle)
             print_state_bottomA = True
@@ -53,26 +53,26 @@ Partial Module Module_PrintForms
         ElseIf g_My1099Copy = eHJNYN113(26872) Then
             Select Case g_strYear
                 Case 2021
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_1_21.GetHbitmap())
+                    my_image = My.Resources.f1099nec_1_21
                 Case 2022, 2023
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_1_22.GetHbitmap())
+                    my_image = My.Resources.f1099nec_1_22
                 Case 2024
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_1_24.GetHbitmap())
+                    my_image = My.Resources.f1099nec_1_24
                 Case 2025, 2026
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_1_25.GetHbitmap())
+                    my_image = My.Resources.f1099nec_1_25
             End Select
             C1PdfDocument1.DrawImage(my_image, C1PdfDocument1.PageRectangle)
             print_state_bottomA = True
         ElseIf g_My1099Copy = eHJNYN113(26888) Then
             Select Case g_strYear
                 Case 2021
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_2_21.GetHbitmap())
+                    my_image = My.Resources.f1099nec_2_21
                 Case 2022, 2023
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_2_22.GetHbitmap())
+                    my_image = My.Resources.f1099nec_2_22
                 Case 2024
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_2_24.GetHbitmap())
+                    my_image = My.Resources.f1099nec_2_24
                 Case 2025, 2026
-                    my_image = Drawing.Image.FromHbitmap(My.Resources.f1099nec_2_25.GetHbitmap())
+                    my_image = My.Resources.f1099nec_2_25
             End Select
             C1PdfDocument1.DrawImage(my_image, C1PdfDocument1.PageRectangle)
         Else

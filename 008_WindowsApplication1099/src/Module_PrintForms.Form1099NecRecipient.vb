@@ -42,15 +42,15 @@ Partial Module Module_PrintForms
         ' background.
         Select Case g_strYear
             Case 2025, 2026
-                img = Image.FromHbitmap(My.Resources.f1099nec_3_25.GetHbitmap())
+                img = My.Resources.f1099nec_3_25
             Case 2024
-                img = Image.FromHbitmap(My.Resources.f1099nec_3_24.GetHbitmap())
+                img = My.Resources.f1099nec_3_24
             Case 2023
-                img = Image.FromHbitmap(My.Resources.f1099nec_3_23.GetHbitmap())
+                img = My.Resources.f1099nec_3_23
             Case 2022
-                img = Image.FromHbitmap(My.Resources.f1099nec_3_22.GetHbitmap())
+                img = My.Resources.f1099nec_3_22
             Case 2021
-                img = Image.FromHbitmap(My.Resources.f1099nec_3_21.GetHbitmap())
+                img = My.Resources.f1099nec_3_21
 
         End Select
         ' The first page gets its background before the loop, so the first ticked row draws onto

@@ -35,15 +35,15 @@ Partial Module Module_PrintForms
             Case Fonts.GetString(34898)
                 Select Case g_strYear
                     Case 2024, 2025, 2026
-                        g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_b_24.GetHbitmap())
+                        g_improved_image = My.Resources.f1099oid_b_24
                     Case 2020, 2021, 2022, 2023
-                        g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_b_23.GetHbitmap())
+                        g_improved_image = My.Resources.f1099oid_b_23
                 End Select
                 C1PdfDocument1.DrawImage(g_improved_image, C1PdfDocument1.PageRectangle)
             Case Fonts.GetString(34914)
                 Select Case g_strYear
                     Case 2020, 2021, 2022, 2023
-                        g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_c_23.GetHbitmap())
+                        g_improved_image = My.Resources.f1099oid_c_23
                 End Select
                 C1PdfDocument1.DrawImage(g_improved_image, C1PdfDocument1.PageRectangle)
                 box8begins = True
@@ -51,18 +51,18 @@ Partial Module Module_PrintForms
             Case Fonts.GetString(34930)
                 Select Case g_strYear
                     Case 2024, 2025, 2026
-                        g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_1_24.GetHbitmap())
+                        g_improved_image = My.Resources.f1099oid_1_24
                     Case 2020, 2021, 2022, 2023
-                        g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_1_23.GetHbitmap())
+                        g_improved_image = My.Resources.f1099oid_1_23
                 End Select
                 C1PdfDocument1.DrawImage(g_improved_image, C1PdfDocument1.PageRectangle)
                 no_box_borders = True
             Case Fonts.GetString(34946)
                 Select Case g_strYear
                     Case 2024, 2025, 2026
-                        g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_2_24.GetHbitmap())
+                        g_improved_image = My.Resources.f1099oid_2_24
                     Case 2020, 2021, 2022, 2023
-                        g_improved_image = Image.FromHbitmap(My.Resources.f1099oid_2_23.GetHbitmap())
+                        g_improved_image = My.Resources.f1099oid_2_23
                 End Select
                 C1PdfDocument1.DrawImage(g_improved_image, C1PdfDocument1.PageRectangle)
                 no_box_borders = True

@@ -20,7 +20,7 @@ Partial Module Module_PrintForms
             Case "Copy B"
                 Select Case Utility.g_strYear
                     Case 2019, 2020, 2021, 2022, 2023, 2024
-                        bmp = Image.FromHbitmap(My.Resources.f1099q_b_24.GetHbitmap)
+                        bmp = My.Resources.f1099q_b_24
                     Case Else
                 End Select
                 ' Draws the first page's background before the loop. Later pages redraw it after
@@ -29,7 +29,7 @@ Partial Module Module_PrintForms
             Case "Copy C"
                 Select Case Utility.g_strYear
                     Case 2019, 2020, 2021, 2022, 2023, 2024
-                        bmp = Image.FromHbitmap(My.Resources.f1099q_c_24.GetHbitmap)
+                        bmp = My.Resources.f1099q_c_24
                     Case Else
                 End Select
                 C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)

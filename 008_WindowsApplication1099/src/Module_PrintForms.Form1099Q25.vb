@@ -31,7 +31,7 @@ Partial Module Module_PrintForms
             Case "Recipient Copy B"
                 Select Case g_strYear
                     Case 2025, 2026
-                        imgBackground = Image.FromHbitmap(My.Resources.f1099q_b_25.GetHbitmap())
+                        imgBackground = My.Resources.f1099q_b_25
                 End Select
                 C1PdfDocument1.DrawImage(imgBackground, C1PdfDocument1.PageRectangle)
             Case Else

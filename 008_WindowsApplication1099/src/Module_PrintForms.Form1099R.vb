@@ -35,79 +35,79 @@ Partial Module Module_PrintForms
         If g_My1099Copy = My1099Copy_B Then
             Select Case g_strYear
                 Case 2020 + 5
-                    Img = Image.FromHbitmap(My.Resources.f1099r_b_25.GetHbitmap)
+                    Img = My.Resources.f1099r_b_25
                 Case 2020 + 4
-                    Img = Image.FromHbitmap(My.Resources.f1099r_b_24.GetHbitmap)
+                    Img = My.Resources.f1099r_b_24
                 Case 2020 + 3
-                    Img = Image.FromHbitmap(My.Resources.f1099r_b_23.GetHbitmap)
+                    Img = My.Resources.f1099r_b_23
                 Case 2020 + 2
-                    Img = Image.FromHbitmap(My.Resources.f1099r_b_22.GetHbitmap)
+                    Img = My.Resources.f1099r_b_22
                 Case 2020 + 1
-                    Img = Image.FromHbitmap(My.Resources.f1099r_b_21.GetHbitmap)
+                    Img = My.Resources.f1099r_b_21
                 Case 2020 + 0
-                    Img = Image.FromHbitmap(My.Resources.f1099r_b_20.GetHbitmap)
+                    Img = My.Resources.f1099r_b_20
             End Select
             C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = My1099Copy_C Then
             Select Case g_strYear
                 Case 2020 + 5
-                    Img = Image.FromHbitmap(My.Resources.f1099r_c_25.GetHbitmap)
+                    Img = My.Resources.f1099r_c_25
                 Case 2020 + 4
-                    Img = Image.FromHbitmap(My.Resources.f1099r_c_24.GetHbitmap)
+                    Img = My.Resources.f1099r_c_24
                 Case 2020 + 3
-                    Img = Image.FromHbitmap(My.Resources.f1099r_c_23.GetHbitmap)
+                    Img = My.Resources.f1099r_c_23
                 Case 2020 + 2
-                    Img = Image.FromHbitmap(My.Resources.f1099r_c_22.GetHbitmap)
+                    Img = My.Resources.f1099r_c_22
                 Case 2020 + 1
-                    Img = Image.FromHbitmap(My.Resources.f1099r_c_21.GetHbitmap)
+                    Img = My.Resources.f1099r_c_21
                 Case 2020 + 0
-                    Img = Image.FromHbitmap(My.Resources.f1099r_c_20.GetHbitmap)
+                    Img = My.Resources.f1099r_c_20
             End Select
             C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
         ElseIf g_My1099Copy = My1099Copy_D Then
             Select Case g_strYear
                 Case 2020 + 3
-                    Img = Image.FromHbitmap(My.Resources.f1099r_d_23.GetHbitmap)
+                    Img = My.Resources.f1099r_d_23
                 Case 2020 + 2
-                    Img = Image.FromHbitmap(My.Resources.f1099r_d_22.GetHbitmap)
+                    Img = My.Resources.f1099r_d_22
                 Case 2020 + 1
-                    Img = Image.FromHbitmap(My.Resources.f1099r_d_21.GetHbitmap)
+                    Img = My.Resources.f1099r_d_21
                 Case 2020 + 0
-                    Img = Image.FromHbitmap(My.Resources.f1099r_d_20.GetHbitmap)
+                    Img = My.Resources.f1099r_d_20
             End Select
             C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
             need_address_string = True
         ElseIf g_My1099Copy = My1099Copy_1 Then
             Select Case g_strYear
                 Case 2020 + 5
-                    Img = Image.FromHbitmap(My.Resources.f1099r_1_25.GetHbitmap)
+                    Img = My.Resources.f1099r_1_25
                 Case 2020 + 4
-                    Img = Image.FromHbitmap(My.Resources.f1099r_1_24.GetHbitmap)
+                    Img = My.Resources.f1099r_1_24
                 Case 2020 + 3
-                    Img = Image.FromHbitmap(My.Resources.f1099r_1_23.GetHbitmap)
+                    Img = My.Resources.f1099r_1_23
                 Case 2020 + 2
-                    Img = Image.FromHbitmap(My.Resources.f1099r_1_22.GetHbitmap)
+                    Img = My.Resources.f1099r_1_22
                 Case 2020 + 1
-                    Img = Image.FromHbitmap(My.Resources.f1099r_1_21.GetHbitmap)
+                    Img = My.Resources.f1099r_1_21
                 Case 2020 + 0
-                    Img = Image.FromHbitmap(My.Resources.f1099r_1_20.GetHbitmap)
+                    Img = My.Resources.f1099r_1_20
             End Select
             C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
             need_address_string = True
         ElseIf g_My1099Copy = My1099Copy_2 Then
             Select Case g_strYear
                 Case 2020 + 5
-                    Img = Image.FromHbitmap(My.Resources.f1099r_2_25.GetHbitmap)
+                    Img = My.Resources.f1099r_2_25
                 Case 2020 + 4
-                    Img = Image.FromHbitmap(My.Resources.f1099r_2_24.GetHbitmap)
+                    Img = My.Resources.f1099r_2_24
                 Case 2020 + 3
-                    Img = Image.FromHbitmap(My.Resources.f1099r_2_23.GetHbitmap)
+                    Img = My.Resources.f1099r_2_23
                 Case 2020 + 2
-                    Img = Image.FromHbitmap(My.Resources.f1099r_2_22.GetHbitmap)
+                    Img = My.Resources.f1099r_2_22
                 Case 2020 + 1
-                    Img = Image.FromHbitmap(My.Resources.f1099r_2_21.GetHbitmap)
+                    Img = My.Resources.f1099r_2_21
                 Case 2020 + 0
-                    Img = Image.FromHbitmap(My.Resources.f1099r_2_20.GetHbitmap)
+                    Img = My.Resources.f1099r_2_20
             End Select
             C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
         Else

@@ -29,23 +29,23 @@ Partial Module Module_PrintForms
             Case "B"
                 Select Case g_strYear
                     Case 2025
-                        imgTemp = Image.FromHbitmap(My.Resources.f1099s_b_25.GetHbitmap)
+                        imgTemp = My.Resources.f1099s_b_25
                     Case 2022, 2023, 2024
-                        imgTemp = Image.FromHbitmap(My.Resources.f1099s_b_22.GetHbitmap)
+                        imgTemp = My.Resources.f1099s_b_22
                     Case 2021
-                        imgTemp = Image.FromHbitmap(My.Resources.f1099s_b_21.GetHbitmap)
+                        imgTemp = My.Resources.f1099s_b_21
                     Case 2020
-                        imgTemp = Image.FromHbitmap(My.Resources.f1099s_b_20.GetHbitmap)
+                        imgTemp = My.Resources.f1099s_b_20
                 End Select
                 C1PdfDocument1.DrawImage(imgTemp, C1PdfDocument1.PageRectangle)
             Case "C"
                 Select Case g_strYear
                     Case 2022, 2023, 2024
-                        imgTemp = Image.FromHbitmap(My.Resources.f1099s_c_22.GetHbitmap)
+                        imgTemp = My.Resources.f1099s_c_22
                     Case 2021
-                        imgTemp = Image.FromHbitmap(My.Resources.f1099s_c_21.GetHbitmap)
+                        imgTemp = My.Resources.f1099s_c_21
                     Case 2020
-                        imgTemp = Image.FromHbitmap(My.Resources.f1099s_c_20.GetHbitmap)
+                        imgTemp = My.Resources.f1099s_c_20
                 End Select
                 C1PdfDocument1.DrawImage(imgTemp, C1PdfDocument1.PageRectangle)
                 blTest = True

@@ -49,10 +49,10 @@ Partial Module Module_PrintForms
             Select Case Utility.g_strYear - 2020
                 Case 0, 1, 2, 3, 4
                     ' 2024
-                    im_blk_a = Image.FromHbitmap(My.Resources.f1099sa_b_24.GetHbitmap)
+                    im_blk_a = My.Resources.f1099sa_b_24
                 Case 5, 6
                     ' 2025
-                    im_blk_a = Image.FromHbitmap(My.Resources.f1099sa_b_25.GetHbitmap)
+                    im_blk_a = My.Resources.f1099sa_b_25
             End Select
             C1PdfDocument1.DrawImage(im_blk_a, C1PdfDocument1.PageRectangle)
         ElseIf Utility.g_My1099Copy = "Copy C" Then
@@ -60,7 +60,7 @@ Partial Module Module_PrintForms
             Select Case Utility.g_strYear - 2020
                 Case 0, 1, 2, 3, 4
                     ' 2024
-                    im_blk_a = Image.FromHbitmap(My.Resources.f1099sa_c_24.GetHbitmap)
+                    im_blk_a = My.Resources.f1099sa_c_24
             End Select
             C1PdfDocument1.DrawImage(im_blk_a, C1PdfDocument1.PageRectangle)
 

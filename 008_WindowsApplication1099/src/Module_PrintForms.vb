@@ -30,15 +30,15 @@ Partial Module Module_PrintForms
             ' 2023 and 2024 both use the 2023 image.
             Select Case g_strYear - 2020
                 Case 5, 6
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_b_25.GetHbitmap())
+                    img = My.Resources.f1099ptr_b_25
                 Case 3, 4
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_b_23.GetHbitmap())
+                    img = My.Resources.f1099ptr_b_23
                 Case 2
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_b_22.GetHbitmap())
+                    img = My.Resources.f1099ptr_b_22
                 Case 1
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_b_21.GetHbitmap())
+                    img = My.Resources.f1099ptr_b_21
                 Case 0
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_b_20.GetHbitmap())
+                    img = My.Resources.f1099ptr_b_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
@@ -46,13 +46,13 @@ Partial Module Module_PrintForms
 
             Select Case g_strYear - 2020
                 Case 3, 4
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_c_23.GetHbitmap())
+                    img = My.Resources.f1099ptr_c_23
                 Case 2
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_c_22.GetHbitmap())
+                    img = My.Resources.f1099ptr_c_22
                 Case 1
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_c_21.GetHbitmap())
+                    img = My.Resources.f1099ptr_c_21
                 Case 0
-                    img = Image.FromHbitmap(My.Resources.f1099ptr_c_20.GetHbitmap())
+                    img = My.Resources.f1099ptr_c_20
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
