@@ -557,7 +557,6 @@ Module Module_AR
             AMEMessageBoxShow(0, AME_Message_Type._Error, ex.Message)
             Return True
         End Try
-        Return False
     End Function
 
 #End Region
