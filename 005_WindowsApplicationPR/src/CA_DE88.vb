@@ -134,12 +134,14 @@ Public NotInheritable Class CA_DE88
 
         Dim rectPg1 As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
+        Dim stream As System.IO.Stream = Nothing
+        Dim img As Image = Nothing
 
         ' draw logo
         If Len(logoPath) Then
-            Dim stream As System.IO.Stream = _
+            stream = _
                     System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(logoPath)
-            Dim img As Image = Image.FromStream(stream)
+            img = Image.FromStream(stream)
             ' The form image is drawn before any text, so the figures land on top of it.
             C1PdfDocument1.DrawImage(img, rectPg1, ContentAlignment.MiddleCenter, ImageSizeModeEnum.Clip)
         End If
@@ -294,6 +296,10 @@ Public NotInheritable Class CA_DE88
         Catch ex As Exception
             MsgBox("Can't print, " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
+            drwFont.Dispose()
+            drwFont1.Dispose()
+            If img IsNot Nothing Then img.Dispose()
+            If stream IsNot Nothing Then stream.Dispose()
             ' The PDF is deleted whether or not printing succeeded, once StartAndWaitProcess has
             ' returned or an error was shown.
             If System.IO.File.Exists(pdfPath) Then
@@ -327,7 +333,7 @@ Public NotInheritable Class CA_DE88
     Private Sub C1DateEdit2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = 13 Then
             If IsDate(C1DateEdit2.Text) Then
-                If CDate(c1DateEdit1.Text) > CDate(C1DateEdit2.Text) Then
+                If IsDate(c1DateEdit1.Text) AndAlso CDate(c1DateEdit1.Text) > CDate(C1DateEdit2.Text) Then
                     ' An end date before the start date is replaced by the start date, which gives
                     ' a one-day range.
                     C1DateEdit2.Text = c1DateEdit1.Text
@@ -335,7 +341,7 @@ Public NotInheritable Class CA_DE88
                     Call RetrieveInfomation()
                 Else
                     SendKeys.Send("{TAB}")
-                    Call RetrieveInfomation()
+                    If IsDate(c1DateEdit1.Text) Then Call RetrieveInfomation()
                 End If
             Else
                 C1DateEdit2.Clear()
