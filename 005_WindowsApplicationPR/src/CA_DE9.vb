@@ -219,15 +219,17 @@ Friend Class CA_DE9
         '**************************************************************************
 
         Dim sf As New StringFormat
+        Dim stream As IO.Stream = Nothing
+        Dim image As Image = Nothing
         '
         '       COMAPNY INFORMATION
         '
         If Len(strPicName) <> 0 Then
             'We only need text format here.
-            Dim stream As IO.Stream = Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strPicName)
+            stream = Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strPicName)
             ' The stream is Nothing if the resource name does not match the embedded file.
             ' FromStream then throws outside the Try, so no print-failed message appears.
-            Dim image As Image = Image.FromStream(stream)
+            image = Image.FromStream(stream)
             ' The form image is drawn first and across the whole page, so the text drawn
             ' afterwards sits on top. All coordinates below are page points over that image.
             C1PdfDocument1.DrawImage(image, C1PdfDocument1.PageRectangle)
@@ -421,7 +423,11 @@ Friend Class CA_DE9
                 My.Computer.FileSystem.DeleteFile(strCopyClm7DB)
             End If
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
+            If image IsNot Nothing Then image.Dispose()
+            If stream IsNot Nothing Then stream.Dispose()
+            fontPrint.Dispose()
+            fontCheck.Dispose()
 
             ' This sits in Finally, so the XML file is offered even when printing failed.
             If isSection2 = True Then
