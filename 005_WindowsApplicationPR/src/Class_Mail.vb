@@ -15,12 +15,13 @@ Public Shared MailSubject As String
         ' Setting Credentials after UseDefaultCredentials replaces the default credentials with
         ' these.
         mySmtpClient.Credentials = basicAuthenticationInfo
+        Dim myMail As System.Net.Mail.MailMessage = Nothing
         Try
             ' add from,to mailaddresses
             fromAddress = AME_Language.RStr(22504)
             ' The passed sender is replaced by a resource string, so From and ReplyTo always use
             ' that address.
-            Dim myMail As New System.Net.Mail.MailMessage(fromAddress, tooAddress)
+            myMail = New System.Net.Mail.MailMessage(fromAddress, tooAddress)
             ' add ReplyTo
             myMail.ReplyToList.Add(fromAddress)
 
@@ -52,6 +53,8 @@ Public Shared MailSubject As String
             mySmtpClient.SendAsync(myMail, myMail)
         Catch ex As Exception
             System.Diagnostics.Debug.WriteLine(ex.ToString())
+            If myMail IsNot Nothing Then myMail.Dispose()
+            mySmtpClient.Dispose()
         End Try
     End Sub
     Private Shared Sub MessageSendCompleted(ByVal sender As Object, ByVal eventArguments As System.ComponentModel.AsyncCompletedEventArgs)
@@ -71,6 +74,10 @@ Public Shared MailSubject As String
             End If
 
         End If
+
+        If msg IsNot Nothing Then msg.Dispose()
+        Dim client As SmtpClient = TryCast(sender, SmtpClient)
+        If client IsNot Nothing Then client.Dispose()
 
     End Sub
 End Class
