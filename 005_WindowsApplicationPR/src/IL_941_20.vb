@@ -137,8 +137,8 @@ Partial Friend Class IL_941_20
         myTaxInfoTextBoxArray(5).Text = FormatNumber(Val(myTaxInfoTextBoxArray(3).Text.ToString.Replace("$", "")) + Val(myTaxInfoTextBoxArray(4).Text.ToString.Replace("$", "")), 2)
         ' Equal amounts fall to the else branch, so a balance of exactly zero shows "Overpayment
         ' Credit".
-        If Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "")) > Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "")) Then
-            myTaxInfoTextBoxArray(6).Text = FormatNumber(Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "")) - Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "")), 2)
+        If Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "").Replace(",", "")) > Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "").Replace(",", "")) Then
+            myTaxInfoTextBoxArray(6).Text = FormatNumber(Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "").Replace(",", "")) - Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "").Replace(",", "")), 2)
         Else
             myTaxInfoTextBoxArray(6).Text = "Overpayment Credit"
         End If
@@ -173,8 +173,8 @@ Partial Friend Class IL_941_20
             Next
             strTmp = intTotalValue.ToString.Trim
             ' The check digit is 10 minus the last digit of the total, so a total of 47 gives 3. A
-            ' total ending in 0 gives "10", which is two characters.
-            intTempValue = 10 - Val(Strings.Right(strTmp, 1))
+            ' total ending in 0 gives 0.
+            intTempValue = (10 - Val(Strings.Right(strTmp, 1))) Mod 10
             strCheckDigit = intTempValue.ToString.Trim
         End If
 
@@ -205,7 +205,7 @@ Partial Friend Class IL_941_20
             If IO.File.Exists(SaveFilelocation) Then
                 My.Computer.FileSystem.DeleteFile(SaveFilelocation)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 #End Region
