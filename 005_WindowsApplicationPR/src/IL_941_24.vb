@@ -232,9 +232,9 @@ Partial Class IL_941_24
         ' Box 5 is box 3 plus box 4. "$" is removed first because Val reads only a leading number
         ' and returns 0 for "$100".
         myTaxInfoTextBoxArray(5).Text = FormatNumber(Val(myTaxInfoTextBoxArray(3).Text.ToString.Replace("$", "")) + Val(myTaxInfoTextBoxArray(4).Text.ToString.Replace("$", "")), 2)
-        ' When box 2 does not exceed the current box 6, box 6 is filled with a row of 65 dots
+        ' When box 2 does not exceed box 5, box 6 is filled with a row of 65 dots
         ' instead of an amount.
-        If Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "")) > Val(myTaxInfoTextBoxArray(6).Text.ToString.Replace("$", "")) Then
+        If Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "")) > Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "")) Then
             myTaxInfoTextBoxArray(6).Text = FormatNumber(Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "")) - Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "")), 2)
         Else
             myTaxInfoTextBoxArray(6).Text = StrDup(65, ".")  'Insufficicent deposit
@@ -310,7 +310,7 @@ Partial Class IL_941_24
             If File.Exists(mySaveDoc) Then
                 My.Computer.FileSystem.DeleteFile(mySaveDoc)
             End If
-            Me.C1PdfDocument1.Dispose()
+            Me.C1PdfDocument1.Clear()
         End Try
 
     End Sub
