@@ -164,7 +164,7 @@ Partial Friend Class IN_UC_5A
             ' This counts grid rows, which means only employees with taxable wages above zero.
             TextBox14.Text = iTotal
         Catch exErr As Exception
-
+            MsgBox(exErr.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
