@@ -29,7 +29,7 @@ Partial Class MN_MDES_1D
     Private Sub ActOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActOk.Click
         Try
             Dim g_ReportParameters As String = String.Empty
-            Dim RPT As New PR_ReportC1PrintDocument
+            Using RPT As New PR_ReportC1PrintDocument
 
 
             ' The report reads this grid directly, so sorting it changes the printed order.
@@ -43,6 +43,7 @@ Partial Class MN_MDES_1D
             If RPT.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox("There was an error processing your request" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
