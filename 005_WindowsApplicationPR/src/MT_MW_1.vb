@@ -84,6 +84,9 @@ Friend Class MT_MW_1
             If System.IO.File.Exists(_StrFileJ) Then
                 My.Computer.FileSystem.DeleteFile(_StrFileJ)
             End If
+            fNormal.Dispose()
+            fTitle.Dispose()
+            _sf.Dispose()
         End Try
     End Sub
 
