@@ -261,6 +261,7 @@ Partial Public NotInheritable Class MainFormPR
 
         ShowForm.Text = ""
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -277,6 +278,7 @@ Partial Public NotInheritable Class MainFormPR
 
         ShowForm.Text = ""
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -293,6 +295,7 @@ Partial Public NotInheritable Class MainFormPR
 
         ShowForm.Text = ""
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -309,6 +312,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_GTNEntries = New PR_GTNEntries
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -322,6 +326,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_ListEntries = New PR_ListEntries
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.Cancel Then
 
@@ -334,6 +339,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_TaxDeposit = New PR_TaxDeposit
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -351,6 +357,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_DateBaseMaintenance = New PR_DateBaseMaintenance
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -364,6 +371,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_PrintBlankChecks = New PR_PrintBlankChecks
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -376,6 +384,7 @@ Partial Public NotInheritable Class MainFormPR
         Cursor.Current = Cursors.WaitCursor
         Dim ShowForm As PR_SetupForm = New PR_SetupForm
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
         End If
@@ -392,6 +401,7 @@ Partial Public NotInheritable Class MainFormPR
 
         ShowForm.Text = ""
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -405,6 +415,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_ATFEntriesNew = New PR_ATFEntriesNew
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -418,6 +429,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_NTGEntries = New PR_NTGEntries
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
@@ -450,6 +462,7 @@ Partial Public NotInheritable Class MainFormPR
 
         Dim ShowForm As PR_Register = New PR_Register
         Dim ShowDialogResults As DialogResult = ShowForm.ShowDialog()
+        ShowForm.Dispose()
 
         If ShowDialogResults = Windows.Forms.DialogResult.OK Then
 
