@@ -33,6 +33,7 @@ Partial Public NotInheritable Class MainFormPR
         ' state.
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
