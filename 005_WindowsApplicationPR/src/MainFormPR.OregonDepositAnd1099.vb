@@ -22,9 +22,10 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
 
         ' The dialog result is not used: OK and Cancel both just return, and this handler does no
-        ' further work on either.
+        ' further work on either beyond releasing the form.
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton277_Click(sender As Object, e As EventArgs) Handles RibbonButton277.Click
@@ -38,6 +39,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton278_Click(sender As Object, e As EventArgs) Handles RibbonButton278.Click
@@ -51,6 +53,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton280_Click(sender As Object, e As EventArgs) Handles RibbonButton280.Click
@@ -66,6 +69,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton282_Click(sender As Object, e As EventArgs) Handles RibbonButton282.Click
@@ -79,6 +83,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton284_Click(sender As Object, e As EventArgs) Handles RibbonButton284.Click
@@ -92,6 +97,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton286_Click(sender As Object, e As EventArgs) Handles RibbonButton286.Click
@@ -105,6 +111,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton288_Click(sender As Object, e As EventArgs) Handles RibbonButton288.Click
@@ -118,6 +125,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton290_Click(sender As Object, e As EventArgs) Handles RibbonButton290.Click
@@ -131,6 +139,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton292_Click(sender As Object, e As EventArgs) Handles RibbonButton292.Click
@@ -144,6 +153,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton294_Click(sender As Object, e As EventArgs) Handles RibbonButton294.Click
@@ -157,6 +167,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton295_Click(sender As Object, e As EventArgs) Handles RibbonButton295.Click
@@ -170,6 +181,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton140_Click(sender As Object, e As EventArgs) Handles RibbonButton140.Click
@@ -194,6 +206,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton296_Click(sender As Object, e As EventArgs) Handles RibbonButton296.Click
@@ -217,11 +230,13 @@ Partial Public NotInheritable Class MainFormPR
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         Else
             Dim g_form As New OR_OQ_23
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
 
         End If
     End Sub
@@ -239,11 +254,13 @@ Partial Public NotInheritable Class MainFormPR
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         Else
             Dim g_form As New OR_Schedule_B_23
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         End If
     End Sub
 
@@ -258,11 +275,13 @@ Partial Public NotInheritable Class MainFormPR
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         Else
             Dim g_form As New OR_132_23
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         End If
     End Sub
 
@@ -275,6 +294,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton194_Click(sender As Object, e As EventArgs) Handles RibbonButton194.Click
@@ -286,6 +306,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton316_Click(sender As Object, e As EventArgs) Handles RibbonButton316.Click
@@ -303,6 +324,7 @@ Partial Public NotInheritable Class MainFormPR
 
                 If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
                 End If
+                g_form.Dispose()
         End Select
 
     End Sub
@@ -316,6 +338,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton318_Click(sender As Object, e As EventArgs) Handles RibbonButton318.Click
@@ -327,6 +350,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton319_Click(sender As Object, e As EventArgs) Handles RibbonButton319.Click
@@ -338,6 +362,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton196_Click(sender As Object, e As EventArgs) Handles RibbonButton196.Click
@@ -361,6 +386,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton298_Click(sender As Object, e As EventArgs) Handles RibbonButton298.Click
@@ -369,6 +395,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton299_Click(sender As Object, e As EventArgs) Handles RibbonButton299.Click
@@ -377,6 +404,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton300_Click(sender As Object, e As EventArgs) Handles RibbonButton300.Click
@@ -389,6 +417,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton301_Click(sender As Object, e As EventArgs) Handles RibbonButton301.Click
@@ -397,6 +426,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton302_Click(sender As Object, e As EventArgs) Handles RibbonButton302.Click
@@ -405,6 +435,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton305_Click(sender As Object, e As EventArgs) Handles RibbonButton305.Click
@@ -422,6 +453,7 @@ Partial Public NotInheritable Class MainFormPR
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         End If
     End Sub
 
@@ -441,16 +473,19 @@ Partial Public NotInheritable Class MainFormPR
                     Dim g_form As New PR_1096_26
                     If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
                     End If
+                    g_form.Dispose()
                 Case 2023, 2024, 2025
 
                     Dim g_form As New PR_1096_23
                     If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
                     End If
+                    g_form.Dispose()
                 Case 2020, 2021, 2022
 
                     Dim g_form As New PR_1096_20
                     If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
                     End If
+                    g_form.Dispose()
                 Case Else
                     ' Same path rule as the blank-form buttons: the file name is appended directly
                     ' to ReportPath.
@@ -472,6 +507,7 @@ Partial Public NotInheritable Class MainFormPR
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         End If
     End Sub
 
@@ -487,6 +523,7 @@ Partial Public NotInheritable Class MainFormPR
 
             If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            g_form.Dispose()
         Catch ex As Exception
             MsgBox("Error in printing report" + ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
         End Try
@@ -498,6 +535,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton51_Click(sender As Object, e As EventArgs) Handles RibbonButton51.Click
@@ -506,6 +544,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
     Private Sub RibbonButton2_Click(sender As Object, e As EventArgs) Handles RibbonButton2.Click
         Cursor.Current = Cursors.WaitCursor
@@ -513,6 +552,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton11_Click(sender As Object, e As EventArgs) Handles RibbonButton11.Click
@@ -521,6 +561,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton34_Click(sender As Object, e As EventArgs) Handles RibbonButton34.Click
@@ -529,6 +570,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton35_Click(sender As Object, e As EventArgs) Handles RibbonButton35.Click
@@ -537,6 +579,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
     Private Sub RibbonButton36_Click(sender As Object, e As EventArgs) Handles RibbonButton36.Click
@@ -545,6 +588,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
     Private Sub RibbonButton37_Click(sender As Object, e As EventArgs) Handles RibbonButton37.Click
         Cursor.Current = Cursors.WaitCursor
@@ -552,6 +596,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If g_form.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
+        g_form.Dispose()
     End Sub
 
 End Class
