@@ -120,6 +120,7 @@ Module Module_1099
                         Loop
                     End Using
                 Catch ex As Exception
+                    AMEMessageBoxShow(0, ex.Message)
                 Finally
                     ' Close in Finally runs even when reading throws, before the Using blocks
                     ' dispose.
@@ -144,7 +145,7 @@ Module Module_1099
                       Select Info
 
             ' The lookup matches on EmpID, but the record's Id is what gets stored as VendorID.
-            _PR_EmployeeInfo = lnq.First
+            _PR_EmployeeInfo = lnq.FirstOrDefault
             If Not IsNothing(_PR_EmployeeInfo) Then
                 Dim _New1099 As New Main_1099
                 With _New1099
