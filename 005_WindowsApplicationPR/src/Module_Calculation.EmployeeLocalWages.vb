@@ -15,7 +15,8 @@ Partial Module Module_Calculation
             Dim query = From p In db.PR_PayInformation
                 Join pt In db.PR_PayType On p.IdDescription Equals pt.IdDescription
                 Where p.Main_CheckRegister.CheckDate >= datFirstDay And p.Main_CheckRegister.CheckDate <= datLastDay _
-                        AndAlso p.Main_CheckRegister.CheckType.Equals(2) And p.PayType
+                        AndAlso p.Main_CheckRegister.CheckType.Equals(2) And p.PayType _
+                        AndAlso p.Main_CheckRegister.IdEmployee = EmpID
                 Select EmpIdentifier = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.Id, p.IdDescription,
                         pt.Local, p.PayType, p.TaxMethod, p.TotalAmount, EmployeeLocal = p.Main_CheckRegister.PR_EmployeeInfo.Local
 
@@ -24,7 +25,8 @@ Partial Module Module_Calculation
             Dim query3 = From p In db.PR_PayInformation
                          Join pt In db.PR_PreTaxDeduction On p.IdDescription Equals pt.IdDescription
                          Where p.Main_CheckRegister.CheckDate >= datFirstDay And p.Main_CheckRegister.CheckDate <= datLastDay _
-                                 AndAlso p.Main_CheckRegister.CheckType.Equals(2) And p.PayType = False
+                                 AndAlso p.Main_CheckRegister.CheckType.Equals(2) And p.PayType = False _
+                                 AndAlso p.Main_CheckRegister.IdEmployee = EmpID
                          Select EmpIdentifier = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.Id, p.IdDescription,
                                  pt.Local, p.PayType, p.TaxMethod, p.TotalAmount, EmployeeLocal = p.Main_CheckRegister.PR_EmployeeInfo.Local
 
@@ -43,17 +45,17 @@ Partial Module Module_Calculation
             For Each g In query2
                 dblSubjestWagesForEmp = 0
                 For Each Row In g
-                    If Row.TaxMethod Then
-                        If Row.PayType AndAlso Row.EmployeeLocal Then
+                    If Row.PayType Then
+                        If Row.EmployeeLocal AndAlso Row.Local Then
                             dblSubjestWagesForEmp += Row.TotalAmount
                         End If
                     Else
-                        If Row.PayType = 2 Then
-                            If Row.PayType AndAlso Not Row.EmployeeLocal Then
+                        If Row.TaxMethod = 2 Then
+                            If Row.EmployeeLocal AndAlso Not Row.Local Then
                                 dblSubjestWagesForEmp += Row.TotalAmount
                             End If
                         Else
-                            If Row.PayType AndAlso Row.EmployeeLocal Then
+                            If Row.EmployeeLocal AndAlso Row.Local Then
                                 dblSubjestWagesForEmp += Row.TotalAmount
                             End If
                         End If
