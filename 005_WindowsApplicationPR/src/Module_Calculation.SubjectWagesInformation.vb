@@ -44,12 +44,12 @@ Partial Module Module_Calculation
 
         ' Year-to-date paychecks are loaded once and filtered in memory for each employee.
         strSQL = "Select * From PR_PayChecks Where CheckDay >= '" + datFirstDayOfYear.ToShortDateString() _
-                    + "' And CheckDay <= " + CStr(datLastDay) + " Order by EmployeeName, CheckDay"
+                    + "' And CheckDay <= '" + CStr(datLastDay) + "' Order by EmployeeName, CheckDay"
 
         dt_PayChecks = QueryDatabaseForTable("PR_PayChecks", strSQL)
 
         strSQL = "Select * From PR_PayChecks_Detail Where CheckDay >= '" + datFirstDayOfYear.ToShortDateString() _
-                    + "' And CheckDay <= " + CStr(datLastDay) + " Order by EmployeeName, CheckDay"
+                    + "' And CheckDay <= '" + CStr(datLastDay) + "' Order by EmployeeName, CheckDay"
         dt_YmPayChecksDetail = QueryDatabaseForTable("QueryPccsd", strSQL)
 
         ' TypeCheck 0 entries serve details with IsVoid set, and TypeCheck 1 entries serve the
@@ -81,9 +81,9 @@ Partial Module Module_Calculation
         Next
 
         ' Only employees with a paycheck dated on or after datFirstDay drive the loop, and there
-        ' is one reader row per such paycheck.
-        strSQL = "Select EmployeeId, EmployeeName  From PR_PayChecks Where CheckDay >= '" + datFirstDay.ToShortDateString() _
-                       + "' And CheckDay <= " + CStr(datLastDay) + " Order By EmployeeName "
+        ' is one reader row per such employee.
+        strSQL = "Select Distinct EmployeeId, EmployeeName  From PR_PayChecks Where CheckDay >= '" + datFirstDay.ToShortDateString() _
+                       + "' And CheckDay <= '" + CStr(datLastDay) + "' Order By EmployeeName "
 
         Using sqlConnection As New SqlCeConnection(g_strConnectionString)
             Using sqlCmd As New SqlCeCommand(strSQL, sqlConnection)
@@ -99,7 +99,7 @@ Partial Module Module_Calculation
                     Using sqlDataReader As SqlCeDataReader = sqlCmd.ExecuteReader()
                         While (sqlDataReader.Read())
 
-                            strEmployeeName = "Name='" + sqlDataReader("EmployeeName").ToString()
+                            strEmployeeName = "Name='" + sqlDataReader("EmployeeName").ToString() + "'"
 
                             'Get information of current employee
                             row_CurrentEmployee = dt_YmPayrollManagement_III.Select(strEmployeeName)
@@ -124,23 +124,25 @@ Partial Module Module_Calculation
                                     htAmount_Paycheck(intIndex) = 0
                                 Next
 
-                                strEmployeeName = "EmployeeName='" + sqlDataReader("EmployeeName").ToString()
+                                strEmployeeName = "EmployeeName='" + sqlDataReader("EmployeeName").ToString() + "'"
                                 ' Paychecks are taken in PayrollPeriodNo order, so the limits are
                                 ' used up in pay order.
                                 row_PayChecks = dt_PayChecks.Select(strEmployeeName, "PayrollPeriodNo")
 
 
-                                ' When this column is null, the flag keeps the value it already
-                                ' held before this employee.
+                                ' When this column is null, the flag is False for this
+                                ' employee.
                                 If Not (IsDBNull(row_CurrentEmployee(0).Item(62))) Then
                                     blnHasRetirementYes = row_CurrentEmployee(0).Item(62)
+                                Else
+                                    blnHasRetirementYes = False
                                 End If
 
                                 'Loop thru paychecks of each employee, begin from the first day of year
                                 For intIndex_PayDay = 0 To row_PayChecks.GetUpperBound(0) Step 1
 
                                     'Retrieve current paycheck
-                                    strEmployeeName = "CheckId='" + row_PayChecks(intIndex_PayDay).Item(0).ToString()
+                                    strEmployeeName = "CheckId='" + row_PayChecks(intIndex_PayDay).Item(0).ToString() + "'"
                                     ' Details are taken in Index order.
                                     row_currentPayCheck = dt_YmPayChecksDetail.Select(strEmployeeName, "Index")
 
@@ -162,7 +164,7 @@ Partial Module Module_Calculation
                                         If CBool(row_currentPayCheck(intIndexDetail).Item("IsVoid")) Then
 
                                             'Get Payroll-Management by its ID
-                                            strEmployeeName = "PayrollManagementId='" + row_currentPayCheck(intIndexDetail).Item("PayrollManagementId").ToString()
+                                            strEmployeeName = "PayrollManagementId='" + row_currentPayCheck(intIndexDetail).Item("PayrollManagementId").ToString() + "'"
                                             ' Every detail's PayrollManagementId must match a row
                                             ' here. Otherwise the (0) index below throws, the
                                             ' outer Catch ends the whole run, and the remaining
@@ -243,7 +245,7 @@ Partial Module Module_Calculation
                                         Else
 
                                             'Get Payroll-Management by its ID
-                                            strEmployeeName = "PayrollManagementId='" + row_currentPayCheck(intIndexDetail).Item(19).ToString()
+                                            strEmployeeName = "PayrollManagementId='" + row_currentPayCheck(intIndexDetail).Item(19).ToString() + "'"
                                             row_currentPayCheckDetail = dt_YmPayrollManagement_II.Select(strEmployeeName)
                                             ' The pension flag is True unless column 1 of the
                                             ' entry is 2. The entry's item number and the flags
@@ -456,9 +458,9 @@ Partial Module Module_Calculation
                         End While
                     End Using
                 Catch ex As Exception
-                    ' The error is shown and not rethrown. The caller keeps whatever totals were
-                    ' added before the failure.
+                    ' The error is shown and then passed on to the caller.
                     MsgBox(ex.Message)
+                    Throw
                 Finally
                     sqlConnection.Close()
                 End Try
