@@ -47,6 +47,7 @@ Partial Module Module_Calculation
                         Loop
                     End Using
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                 Finally
                     ssConnectionTaxes.Close()
                 End Try
