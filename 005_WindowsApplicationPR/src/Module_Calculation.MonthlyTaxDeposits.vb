@@ -137,6 +137,8 @@ Partial Module Module_Calculation
             Return result
         Catch ex As Exception
             Return 0
+        Finally
+            db.Dispose()
         End Try
     End Function
 
