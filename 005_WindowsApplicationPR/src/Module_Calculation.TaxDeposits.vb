@@ -129,7 +129,9 @@ Partial Module Module_Calculation
             Return decDepositPaid
 
         Catch ex As Exception
-            ' Any exception during the query or the loop makes the function return 0.
+            ' Any exception during the query or the loop is shown, and 0 is returned. It is not
+            ' thrown: several return screens call this from their Load with no handler.
+            MsgBox(ex.Message)
             Return 0
         End Try
 
