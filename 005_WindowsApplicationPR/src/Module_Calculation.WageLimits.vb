@@ -118,7 +118,7 @@ Partial Module Module_Calculation
             If objTotal IsNot Nothing Then decTotal = CDec(objTotal)
             GetTotalGrossWagesForEmployee = decTotal
         Catch ex As Exception
-            GetTotalGrossWagesForEmployee = 0
+            Throw
         End Try
     End Function
 
