@@ -50,8 +50,8 @@ Partial Module Module_Calculation
 
             Return pr1060
         Catch ex As Exception
-            ' Any failure returns 0, so callers cannot tell it apart from having no deductions.
-            Return 0
+            ' A failure is passed on to the caller, so it is not mistaken for having no deductions.
+            Throw
         End Try
     End Function
 #End Region
