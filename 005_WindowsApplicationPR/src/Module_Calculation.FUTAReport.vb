@@ -46,6 +46,7 @@ Partial Module Module_Calculation
                     ' PayType True marks a pay item; False marks a pre-tax deduction.
                     If .PayType Then
                         CheckTypes = PR_PayTypes.Where(Function(C) C.IdDescription = CType(.IdDescription, Long)).ToList
+                        If CheckTypes.Count = 0 Then Continue For
                         ' Only the first matching pay type's FUTA flag decides. dblTemp1 is the
                         ' subject total and dblTemp2 the exempt total.
                         If CheckTypes(0).FUTA Then
@@ -57,6 +58,7 @@ Partial Module Module_Calculation
                     Else
 
                         CheckTypes = PR_PreTaxDeduction.Where(Function(C) C.IdDescription = CType(.IdDescription, Long)).ToList
+                        If CheckTypes.Count = 0 Then Continue For
                         ' For tax method 2 the FUTA flag is read inverted: False adds to the
                         ' subject total.
                         If (.TaxMethod = 2) Then
