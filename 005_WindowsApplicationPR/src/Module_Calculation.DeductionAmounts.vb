@@ -52,6 +52,7 @@ Partial Module Module_Calculation
             dblLocalAmount = 0
             dblOtherLocalAmount = 0
             dblOtherAmount = 0
+            Throw
         End Try
     End Sub
 
@@ -98,7 +99,7 @@ Partial Module Module_Calculation
         Dim strSQL As String = ""
         Dim strWhere As String = ""
 
-        strSQL = System.String.Concat("SELECT * FROM PR_Batch ", "WHERE [PR_Batch].BatchStatus >= 2 ", "AND [PR_Batch].PayDate BETWEEN '", datFirstDay.ToShortDateString, "' AND '", datLastDay.ToShortDateString, "' ", "AND [PR_Batch].EmployeeID = @EmployeeID ", "AND [PR_Batch].LocalityCode = @LocalityCode ", "AND [PR_Batch].StateCode = @StateCode ", "ORDER BY PayDate DESC, BatchNum DESC")
+        strSQL = System.String.Concat("SELECT * FROM PR_Batch ", "WHERE [PR_Batch].BatchStatus >= 2 ", "AND [PR_Batch].PayDate BETWEEN @FirstDay AND @LastDay ", "AND [PR_Batch].EmployeeID = @EmployeeID ", "AND [PR_Batch].LocalityCode = @LocalityCode ", "AND [PR_Batch].StateCode = @StateCode ", "ORDER BY PayDate DESC, BatchNum DESC")
 
         Dim SQLconnection As New SqlCeConnection(g_strConnectionString)
 
@@ -111,6 +112,8 @@ Partial Module Module_Calculation
                 updateCommand.Parameters.AddWithValue("@EmployeeID", If(strEmployeeID, String.Empty))
                 updateCommand.Parameters.AddWithValue("@LocalityCode", If(strLocalityCode, String.Empty))
                 updateCommand.Parameters.AddWithValue("@StateCode", If(strState, String.Empty))
+                updateCommand.Parameters.AddWithValue("@FirstDay", datFirstDay)
+                updateCommand.Parameters.AddWithValue("@LastDay", datLastDay)
 
                 Try
                     SQLconnection.Open()
@@ -178,8 +181,8 @@ Partial Module Module_Calculation
         Using SQLconnection
             Dim updateCommand As New SqlCeCommand(strSQL_Months, SQLconnection)
             Using updateCommand
-                ' Any error ends the loop quietly. Cells and totals already updated keep their new
-                ' values.
+                ' Any error ends the loop and is passed to the caller. Cells and totals already
+                ' updated keep their new values.
                 Try
                     SQLconnection.Open()
                     Using reader As SqlCeDataReader = updateCommand.ExecuteReader
@@ -235,6 +238,7 @@ Partial Module Module_Calculation
 
                     End Using
                 Catch ex As Exception
+                    Throw
                 Finally
                     SQLconnection.Close()
                 End Try
