@@ -30,7 +30,9 @@ Partial Module Module_Calculation
 
             Return decReturn
         Catch ex As Exception
-            ' Any failure returns 0, the same as having no deductions.
+            ' Any failure is shown and returns 0. It is not thrown: the state return screens call
+            ' this from their Load and combo box handlers with no handler of their own.
+            MsgBox(ex.Message)
             Return 0
         End Try
     End Function
@@ -61,19 +63,19 @@ Partial Module Module_Calculation
                     End If
                 Next
             End With
-            ' Equal totals, including when no pay lines are flagged at all, return 1, which also
+            ' Equal totals, including when no pay lines are flagged at all, return 100, which also
             ' keeps the division below from running on a zero total.
             If decTotalAmount = decTotalPayAmount Then
-                decReturn = 1
+                decReturn = 100
             Else
                 ' Gives a percentage rounded to two places, not a fraction, so 250 of 1000 yields
-                ' 25.00, while a full share yields 1 from the branch above.
+                ' 25.00, while a full share yields 100 from the branch above.
                 decReturn = FormatNumber(decTotalPayAmount * 100 / decTotalAmount, 2)
             End If
 
             Return decReturn
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
     End Function
 
