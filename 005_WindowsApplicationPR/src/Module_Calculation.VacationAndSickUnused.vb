@@ -12,6 +12,7 @@ Partial Module Module_Calculation
 
             Dim dat_VacationFrom As DateTime
             Dim dat_SickFrom As DateTime
+            Dim dat_CheckFrom As DateTime
 
             Dim int_Vac_Accumulated As Integer
             Dim int_Vac_Used As Integer
@@ -42,12 +43,12 @@ Partial Module Module_Calculation
 
             intPP = 0
 
-            ' The query is deferred and captures dat_VacationFrom as a variable, so it runs with
+            ' The query is deferred and captures dat_CheckFrom as a variable, so it runs with
             ' whatever start date the lines below settle on. It also runs once per check, when
             ' filtered at the per-check loop.
             Dim query = From c1 In _myDB.PR_PayInformation
                         Join c2 In _myDB.PR_PayType On c1.IdDescription Equals c2.IdDescription
-                        Where c1.Main_CheckRegister.IdEmployee.Equals(strEmpID) And (c1.Main_CheckRegister.CheckDate >= dat_VacationFrom And c1.Main_CheckRegister.CheckDate <= datAsOfDate)
+                        Where c1.Main_CheckRegister.IdEmployee.Equals(strEmpID) And (c1.Main_CheckRegister.CheckDate >= dat_CheckFrom And c1.Main_CheckRegister.CheckDate <= datAsOfDate)
                         Select c1.PostID,
                         c1.StateCode,
                         c1.RegHours,
@@ -123,13 +124,14 @@ Partial Module Module_Calculation
                 check_Vac_Cont = False
                 check_Sick_Cont = False
 
-                ' This returns only non-void checks of CheckType 2 dated from the vacation start
-                ' date through the as-of date. The sick start date is not used for the range.
-                ' Grouping by the one employee yields at most one group, so with no matching
-                ' checks the loop never runs and no ByRef output is assigned.
+                ' This returns only non-void checks of CheckType 2 dated from the earlier of the
+                ' vacation and sick start dates through the as-of date.
+                ' Grouping by the one employee yields at most one group, and the balances below
+                ' are worked out even when no check matches.
+                dat_CheckFrom = If(dat_SickFrom < dat_VacationFrom, dat_SickFrom, dat_VacationFrom)
                 Dim query_Main_CheckRegister = From r1 In _myDB.Main_CheckRegister
                                                Where r1.IdEmployee.Equals(_EmployeeInfo.Id) And
-                                                     (r1.CheckDate >= dat_VacationFrom.ToShortDateString And
+                                                     (r1.CheckDate >= dat_CheckFrom And
                                                      r1.CheckDate <= datAsOfDate) AndAlso
                                                      Not r1.CheckVoid AndAlso
                                                      r1.CheckType.Equals(2)
@@ -156,7 +158,7 @@ Partial Module Module_Calculation
                                     int_Sick_Used += _rec.RegHours
 
                                     If _rec.VacationStartAccrualDate Then
-                                        If IsNothing(_EmployeeInfo.VacationStartAccrualDate) Then
+                                        If IsNothing(_EmployeeInfo.SickStartAccrualDate) Then
                                             int_Sick_Accumulated += _rec.RegHours
                                             check_Sick_Cont = True
                                         ElseIf _check.CheckDate >= _EmployeeInfo.SickStartAccrualDate Then
@@ -166,7 +168,7 @@ Partial Module Module_Calculation
                                         End If
                                     End If
                                 Case 4
-                                    int_Vac_Used += _rec.RegHours
+                                    If _check.CheckDate >= dat_VacationFrom Then int_Vac_Used += _rec.RegHours
                                     If _rec.VacationStartAccrualDate Then
                                         If IsNothing(_EmployeeInfo.VacationStartAccrualDate) Then
                                             int_Vac_Accumulated += _rec.RegHours
@@ -188,7 +190,7 @@ Partial Module Module_Calculation
                                             check_Vac_Cont = True
                                         End If
 
-                                        If IsNothing(_EmployeeInfo.VacationStartAccrualDate) Then
+                                        If IsNothing(_EmployeeInfo.SickStartAccrualDate) Then
                                             Dim isInclude = _rec.IsBonus
                                             If isInclude = "False" OrElse isInclude = "False" OrElse isInclude = "False" OrElse isInclude = "False" Then
                                                 ' Sick accumulation counts regular, OT and DT hours
@@ -219,14 +221,15 @@ Partial Module Module_Calculation
 
                         ' With accrue type 0, each qualifying check earns a fixed amount. For
                         ' example, 10 qualifying checks at AccrualPerCheck 4 give 40.
-                        If _EmployeeInfo.VacationAccrueType = 0 AndAlso check_Vac_Cont Then
+                        If _EmployeeInfo.VacationAccrueType = 0 AndAlso check_Vac_Cont AndAlso Not IsNothing(_VacationAndSick) Then
                             int_Vac_Cur_Accrued += _VacationAndSick.AccrualPerCheck
                         End If
 
-                        If _EmployeeInfo.SickAccrueType = 0 AndAlso check_Sick_Cont Then
+                        If _EmployeeInfo.SickAccrueType = 0 AndAlso check_Sick_Cont AndAlso Not IsNothing(_VacationAndSick1) Then
                             int_Sick_Cur_Accrued += _VacationAndSick1.AccrualPerCheck
                         End If
                     Next
+                Next
 
 
                     ' The raw hour totals are published first. The accrue-type branches below then
@@ -236,11 +239,15 @@ Partial Module Module_Calculation
                     intSickAccumulated = int_Sick_Accumulated
                     intSickUsed = int_Sick_Used
 
+                    If IsNothing(_VacationAndSick) Then
+                        intVacAvailable = 0
+                    Else
                     Select Case _EmployeeInfo.VacationAccrueType
                         Case 0
-                            ' RemainingVacation is not part of this all-zero test. A row with only
-                            ' a remaining vacation balance therefore reports 0 available.
-                            If _VacationAndSick.RemainingSick = 0 And
+                            ' RemainingVacation is part of this all-zero test, so a row with only
+                            ' a remaining vacation balance is not reported as 0 available.
+                            If _VacationAndSick.RemainingVacation = 0 And
+                            _VacationAndSick.RemainingSick = 0 And
                             _VacationAndSick.AnnualAllowance = 0 And
                             _VacationAndSick.RollOverVacation = 0 And
                             _VacationAndSick.AdjustedSick_NoClear = 0 And
@@ -358,7 +365,11 @@ Partial Module Module_Calculation
 
                             End If
                     End Select
+                    End If
 
+                    If IsNothing(_VacationAndSick1) Then
+                        intSickAvailable = 0
+                    Else
                     Select Case _EmployeeInfo.SickAccrueType
                         Case 0
                             If _VacationAndSick1.RemainingSick = 0 And
@@ -377,9 +388,9 @@ Partial Module Module_Calculation
                                 Else
                                     intSickUsed = intSickUsed - _VacationAndSick1.AdjustedSick_NoClear
                                 End If
-                                ' Unlike the vacation branch, this cap runs even when
-                                ' AnnualAllowance is zero. A positive total then becomes zero.
-                                intSickAccumulated = IIf(intSickAccumulated > _VacationAndSick1.AnnualAllowance, _VacationAndSick1.AnnualAllowance, intSickAccumulated)
+                                ' As in the vacation branch, this cap runs only when
+                                ' AnnualAllowance is positive.
+                                If _VacationAndSick1.AnnualAllowance > 0 Then intSickAccumulated = IIf(intSickAccumulated > _VacationAndSick1.AnnualAllowance, _VacationAndSick1.AnnualAllowance, intSickAccumulated)
 
                                 intSickAvailable = intSickAccumulated - intSickUsed
                             End If
@@ -448,7 +459,7 @@ Partial Module Module_Calculation
                                 End If
                             End If
                     End Select
-                Next
+                    End If
 
             End If
         Catch ex As Exception
