@@ -37,8 +37,8 @@ Partial Module Module_Calculation
             Return decReturnValue
 
         Catch ex As Exception
-            ' Errors are reported as zero, the same result as having no wages.
-            Return 0
+            ' Errors are passed to the caller so they are not mistaken for having no wages.
+            Throw
         End Try
 
     End Function
