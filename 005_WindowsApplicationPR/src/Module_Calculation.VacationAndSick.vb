@@ -80,7 +80,7 @@ Partial Module Module_Calculation
             ' culture, so the text must be in a form the database parses.
             strSQLQuery = "SELECT EmployeeID, PayPeriod, LeaveType, HoursPerLeaveDay, Vacation, Vacation2, Over100pct, DollarTotal, " & _
                             " EarnType, IsTaxable, PayPeriod2, HoursUsedPerLeaveDay, SeqNo, TC_Group, Comment, DateUsed, " & _
-                            " (Select Created from PR_TimeCardGroups a Where a.ID=PR_TimeCardFromPayroll.GroupID) as DateCreated  " & _
+                            " (Select Created from PR_TimeCardGroups a Where a.ID=PR_TimeCardFromPayroll.GroupID) as DateCreated, GroupID  " & _
                             "From PR_TimeCardFromPayroll " & _
                             "Where DateUsed>= '" & datStartDateOfVacYear.ToShortDateString & " 00:00' And DateUsed<= '" & datAsOfDate.ToShortDateString & " 23:59' " & _
                                 " And EmployeeID = '" & strSafeEmployeeID & "' And Status In (1,2,4) " & _
@@ -113,12 +113,12 @@ Partial Module Module_Calculation
             Dim strFilter As String = String.Empty
 
             ' This sum query drives the reader loop. It is filtered to one employee and grouped by
-            ' EmployeeID, so the loop runs at most once. With no qualifying rows the totals stay
+            ' time card group, so the loop runs once per group. With no qualifying rows the totals stay
             ' 0, while the accrual setup steps below still run.
-            strSQLQuery = "Select Sum(DollarTotal) as TotalAllowSick_1 " & _
-                        "From PR_TimeCardFromPayroll " & _
-                        "Where DateUsed>= '" & datStartDateOfVacYear.ToShortDateString & " 0:00' And DateUsed<= '" & datAsOfDate.ToShortDateString & " 23:59' And EmployeeID = '" & strSafeEmployeeID & "' And Status In (1,2,4) And EarnType = '6a' And DollarTotal <> 0 " & _
-                        " Group By EmployeeID"
+            strSQLQuery = "Select t.GroupID, Max(g.Created) as DateCreated, Sum(t.DollarTotal) as TotalAllowSick_1 " & _
+                        "From PR_TimeCardFromPayroll t Left Join PR_TimeCardGroups g On g.ID = t.GroupID " & _
+                        "Where t.DateUsed>= '" & datStartDateOfVacYear.ToShortDateString & " 0:00' And t.DateUsed<= '" & datAsOfDate.ToShortDateString & " 23:59' And t.EmployeeID = '" & strSafeEmployeeID & "' And t.Status In (1,2,4) And t.EarnType = '6a' And t.DollarTotal <> 0 " & _
+                        " Group By t.EmployeeID, t.GroupID"
 
             Using connection As New SqlCeConnection(g_strConnectionString)
                 Using CommandObject As SqlCeCommand = New SqlCeCommand(strSQLQuery, connection)
@@ -128,30 +128,30 @@ Partial Module Module_Calculation
                         ' The flags are reset only here, not per reader row, so once any time card
                         ' qualifies they stay True.
                         blnCanAccrueOnVacation = False : blnCanAccrueOnSick = False
-                        strFilter = "EmployeeID = '" & strSafeEmployeeID
+                        strFilter = "EmployeeID = '" & strSafeEmployeeID & "'"
                         ' Every later dtFilterStaySame(0) and dtFilterAdd(0) read assumes at least
                         ' one row matched. With none, the exception goes to the Catch below and
                         ' only its message is shown.
                         Dim dtFilterStaySame As DataRow() = dtEmpAllowSickUsed.Select(strFilter)
-                        strFilter = "EmployeeID = '" & strSafeEmployeeID
+                        strFilter = "EmployeeID = '" & strSafeEmployeeID & "'"
                         Dim dtFilterAdd As DataRow() = dtEmpSVSetup.Select(strFilter)
 
                         Using reader As SqlCeDataReader = CommandObject.ExecuteReader()
                             Dim dtTCGroupAttrRows() As DataRow
 
                             While reader.Read
-                                strFilter = "ID=" & reader("GroupID").ToString
+                                strFilter = "GroupID=" & reader("GroupID").ToString
                                 Dim dtTimeCardRows As DataRow() = dtTimeCard.Select(strFilter)
 
                                 ' An empty match gives an upper bound of -1, so the loop body is
                                 ' skipped.
                                 For i As Integer = 0 To dtTimeCardRows.GetUpperBound(0)
-                                    strFilter = "TC_Group = " & dtTimeCardRows(i).Item(19)
+                                    strFilter = "TC_Group = " & dtTimeCardRows(i).Item(13)
                                     dtTCGroupAttrRows = dtTimeCardGroupAttr.Select(strFilter)
                                     ' A time card whose group has no attribute row is skipped
                                     ' entirely, so it counts neither as used nor as accumulated.
                                     If dtTCGroupAttrRows.Length <> 0 Then
-                                        Select Case dtTimeCardRows(i).Item(19)
+                                        Select Case dtTimeCardRows(i).Item(13)
                                             ' Sick hours always count as used, and count as
                                             ' accumulated only when the group attribute flag is
                                             ' set.
@@ -159,8 +159,8 @@ Partial Module Module_Calculation
                                                 intTempSickUsed += dtTimeCardRows(i).Item(3)
 
                                                 If dtTCGroupAttrRows(0).Item(12) Then
-                                                    'No VacationStartAccrualDate then accrue directly
-                                                    If IsNothing(resEmp.VacationStartAccrualDate) Then
+                                                    'No SickStartAccrualDate then accrue directly
+                                                    If IsNothing(resEmp.SickStartAccrualDate) Then
                                                         intTempSickAccumulated += dtTimeCardRows(i).Item(3)
                                                         blnCanAccrueOnSick = True
                                                     Else
@@ -204,11 +204,11 @@ Partial Module Module_Calculation
                                                         End If
                                                     End If
 
-                                                    If IsNothing(resEmp.VacationStartAccrualDate) Then
+                                                    If IsNothing(resEmp.SickStartAccrualDate) Then
                                                         ' For earn types 3a, 3b, 3c and 61 the sick accrual
                                                         ' adds positions 3, 4 and 5, e.g. 8 + 2 + 1 = 11
                                                         ' hours. Any other earn type adds only position 3.
-                                                        Select Case dtTimeCardRows(i).Item(13)
+                                                        Select Case dtTimeCardRows(i).Item(8)
                                                             Case "3a", "3b", "3c", "61"
                                                                 intTemp = dtTimeCardRows(i).Item(3) + dtTimeCardRows(i).Item(4) + dtTimeCardRows(i).Item(5)
                                                                 intTempSickAccumulated += intTemp
@@ -220,7 +220,7 @@ Partial Module Module_Calculation
                                                         'with SickStartAccrualDate then check the earn type need to be continued
                                                         datTempDate = reader("DateCreated").ToString
                                                         If datTempDate >= resEmp.SickStartAccrualDate Then
-                                                            Select Case dtTimeCardRows(i).Item(13)
+                                                            Select Case dtTimeCardRows(i).Item(8)
                                                                 Case "3a", "3b", "3c", "61"
                                                                     intTemp = dtTimeCardRows(i).Item(3) + dtTimeCardRows(i).Item(4) + dtTimeCardRows(i).Item(5)
                                                                     intTempSickAccumulated += intTemp
@@ -299,11 +299,11 @@ Partial Module Module_Calculation
                                     Else
                                         If dtFilterStaySame(0).Item(4) <> 0 AndAlso dtFilterStaySame(0).Item(5) <> 0 Then
                                             ' Per-hour accrual is hours counted / position 4 *
-                                            ' position 5, capped at position 6, e.g. 520 / 40 * 2
+                                            ' position 5, capped at a positive position 6, e.g. 520 / 40 * 2
                                             ' = 26. The division is floating point, and the
                                             ' assignment to Integer rounds.
                                             intTemp = (intVacAccumulated / dtFilterStaySame(0).Item(4)) * dtFilterStaySame(0).Item(5)
-                                            intVacAccumulated = IIf(intTemp > dtFilterStaySame(0).Item(6), dtFilterStaySame(0).Item(6), intTemp)
+                                            intVacAccumulated = IIf(dtFilterStaySame(0).Item(6) > 0 AndAlso intTemp > dtFilterStaySame(0).Item(6), dtFilterStaySame(0).Item(6), intTemp)
 
                                         Else
                                             ' Without both rate values, a nonzero position 6
