@@ -128,6 +128,7 @@ Partial Module Module_Calculation
                                     rowsJobMaster = datDetailDB.Select(strEmployeeKey, constDatePaid)
 
                                     'assignment status
+                                    blnIsAssginMentUS = False
                                     If Not IsDBNull(rowsEmployees(0).Item(constIsAssignment)) Then
                                         blnIsAssginMentUS = CBool(rowsEmployees(0).Item(constIsAssignment))
                                     End If
@@ -473,6 +474,7 @@ Partial Module Module_Calculation
             End Using
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
