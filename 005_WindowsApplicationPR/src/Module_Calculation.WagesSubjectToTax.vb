@@ -6,7 +6,7 @@ Imports WindowsApplication_PR.Utility
 Partial Module Module_Calculation
     ''' <summary>
     ''' Fills the caller's dictionary with twelve subject flags per EmployeeNumber. Errors are
-    ''' swallowed, so the dictionary may come back partly filled or empty.
+    ''' passed on to the caller.
     ''' </summary>
     Friend Sub LoadEmployeeSubjectFlagsInformation(ByRef dictionaryEmployee As Dictionary(Of Long, Integer()))
         Dim strSQL As String = String.Empty
@@ -32,8 +32,7 @@ Partial Module Module_Calculation
                             ' The slot order must match enumFlag, because callers index this array
                             ' with eFlag. Slots 9 and 10 are always 0, so an eFlag of 9 or 10
                             ' never counts an employee as subject. A repeated EmployeeNumber makes
-                            ' Add throw, and the empty Catch then stops loading, keeping only the
-                            ' rows read so far.
+                            ' Add throw, and the error is passed on to the caller.
                             dictionaryEmployee.Add(CLng(hReader("EmployeeNumber")), New Integer(11) {CInt(hReader("FederalDoesSubjectToSocialSecurity")),
                                 CInt(hReader("FederalDoesSubjectToMedicare")),
                                 CInt(hReader("FederalDoesSubjectToFUTA")),
@@ -49,6 +48,7 @@ Partial Module Module_Calculation
                         Loop
                     End Using
                 Catch ex As System.Exception
+                    Throw
 
                 Finally
                     conn.Close()
@@ -82,7 +82,7 @@ Partial Module Module_Calculation
                     Using hReader As SqlCeDataReader = comm.ExecuteReader
                         Do While hReader.Read()
                             If hReader("IsPayItem") = 1 Then
-                                strWorkOn = "Where ID = " & hReader("PreTaxCodeID").ToString()
+                                strWorkOn = "ID = " & hReader("PreTaxCodeID").ToString()
                                 arryRows = datPayCodes.Select(strWorkOn)
                                 If arryRows.Length <> 0 Then
                                     ' The key is this table's ID, not PreTaxCodeID. A duplicate ID
@@ -103,7 +103,7 @@ Partial Module Module_Calculation
                                                                                                      arryRows(0)(11)})
                                 End If
                             Else
-                                strWorkOn = "Where ID = " & hReader("PreTaxCodeID").ToString()
+                                strWorkOn = "ID = " & hReader("PreTaxCodeID").ToString()
                                 arryRows = datDeductionCodes.Select(strWorkOn)
                                 If arryRows.Length <> 0 Then
                                     ' Deduction rows are shifted by two columns against pay rows.
@@ -216,7 +216,7 @@ Partial Module Module_Calculation
                 ' Only EmployeeID narrows the rows. Every other selection adds no filter and so
                 ' covers all employees. Single quotes are doubled so the ID stays one SQL string
                 ' literal.
-                strSQL = " AND PayrollPeriodsDetail.EmployeeNumber = '" & Replace(strEmpID, "'", "''") & "'"
+                strSQL = " WHERE ID IN (SELECT PayRollPeriodID FROM PayrollPeriodsDetail WHERE PayrollPeriodsDetail.EmployeeNumber = '" & Replace(strEmpID, "'", "''") & "')"
 
             Case enumEmployeeSelect.All
                 strSQL = ""
@@ -259,7 +259,7 @@ Partial Module Module_Calculation
                     Using hReader As SqlCeDataReader = comm.ExecuteReader
                         Do While hReader.Read()
 
-                            strWorkOn = "WHERE ID = " & hReader("ID").ToString()
+                            strWorkOn = "ID = " & hReader("ID").ToString()
 
                             arryRowsFilterd = datPayrollPeriod.Select(strWorkOn)
                             'WE GOT TO EVALUATE POSTING
@@ -286,7 +286,7 @@ Partial Module Module_Calculation
 
                                         For intCounter = 0 To arryRows.GetUpperBound(0)
 
-                                            strWorkOn = "WHERE PayrollPeriodID = " & arryRows(intCounter)(0).ToString()
+                                            strWorkOn = "PayrollPeriodID = " & arryRows(intCounter)(0).ToString() & " AND EmployeeNumber = '" & Replace(hReader("EmployeeNumber").ToString(), "'", "''") & "'"
 
                                             arryRowsFilterd = datEmployeeDetail.Select(strWorkOn, "EmployeeNumber ASC")
 
@@ -296,8 +296,8 @@ Partial Module Module_Calculation
                                             For intCounterX = 0 To arryRowsFilterd.GetUpperBound(0)
                                                 ' A detail row whose item ID (column 19) has no
                                                 ' entry in the pay and deduction flags throws here.
-                                                ' The Catch below then turns the whole total into 0,
-                                                ' not just this row's share.
+                                                ' The Catch below then passes the error on to the
+                                                ' caller.
                                                 arryEmp = dictionaryPayAndPreTax(CLng(arryRowsFilterd(intCounterX)(19)))
                                                 blnTaxIsWorked = CBool(IIf(arryEmp(eFlag) = 0, False, True))
 
@@ -323,9 +323,9 @@ Partial Module Module_Calculation
                     Return curTotalWages
 
                 Catch ex As Exception
-                    ' Any failure, including a missing item flag or a failed load, yields 0, which
-                    ' callers cannot tell apart from having no taxable wages.
-                    Return 0D
+                    ' Any failure, including a missing item flag or a failed load, is passed on to
+                    ' the caller.
+                    Throw
                 Finally
                     conn.Close()
                 End Try
