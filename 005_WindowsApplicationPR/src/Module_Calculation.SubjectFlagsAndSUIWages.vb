@@ -82,8 +82,8 @@ Partial Module Module_Calculation
         Try
             Dim strSelect As String = String.Empty
             strSelect += "SELECT * FROM PR_Deduction_Table " +
-                         " WHERE ACCUM_EndDate >= '" + datFirstDayThisYear.ToShortDateString + "' AND " +
-                               "ACCUM_EndDate <= '" + datQuarterLastDay.ToShortDateString + "'" +
+                         " WHERE ACCUM_EndDate >= '" + datFirstDayThisYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                               "ACCUM_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "'" +
                                " ORDER BY ACCUM_EndDate, EmployeeNumber, ACCUM_Type"
             Dim dtDeduction As DataTable = QueryDatabaseForTable("PR_Deduction_Table", strSelect)
             strSelect = "SELECT * FROM PR_Payroll_Deduction_Table" +
@@ -102,6 +102,7 @@ Partial Module Module_Calculation
             Dim flagcontinous As Boolean = False
             Dim strFilter As String = String.Empty
             Dim sumforState, balanceState, sumform As Decimal
+            Dim processedEmployees As New System.Collections.Generic.HashSet(Of String)
 
             ' With an employee ID, only that employee's quarter rows drive the loop. Otherwise
             ' every employee's rows do.
@@ -129,7 +130,7 @@ Partial Module Module_Calculation
                             Do While reader.Read
                                 strFilter = "EmployeeNumber = " + reader.Item("EmployeeNumber").ToString
                                 rowQuarterlyDeduction = dtQuarterlyDeduction.Select(strFilter)
-                                If rowQuarterlyDeduction.Length <> 0 Then
+                                If rowQuarterlyDeduction.Length <> 0 AndAlso processedEmployees.Add(reader.Item("EmployeeNumber").ToString) Then
                                     ' The quarter total and year-to-date balance restart for each
                                     ' reader row.
                                     sumforState = 0 : balanceState = 0
@@ -139,7 +140,7 @@ Partial Module Module_Calculation
                                     ' the previous row.
                                     If Not IsDBNull(rowQuarterlyDeduction(0).Item(62)) Then flagcontinous = CBool(rowQuarterlyDeduction(0).Item(62))
                                     For irow = 0 To FWT.GetUpperBound(0)
-                                        strFilter = "EmployeeNumber =" + FWT(irow)(0).ToString
+                                        strFilter = "EmployeeNumber =" + FWT(irow)(0).ToString + " AND AccumDeduct_EndDate = #" + CDate(FWT(irow).Item("ACCUM_EndDate")).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "# AND ACCUM_Type = " + FWT(irow).Item("ACCUM_Type").ToString
                                         statetax = dtPayrollDeduceTable.Select(strFilter, "EmployeeNumber")
                                         sumform = 0
                                         For jrow = 0 To statetax.GetUpperBound(0)
@@ -196,17 +197,18 @@ Partial Module Module_Calculation
                             Loop
                         End Using
                     Catch ex As Exception
-                        ' A read error is shown to the user, and the total gathered so far is
-                        ' still returned.
+                        ' A read error is shown to the user and then passed to the caller.
                         MsgBox(ex.Message)
                         sqlConnect.Close()
+                        Throw
                     End Try
                 End Using
             End Using
             GetStateSubjestWagesForSUI = dblTotalPayrollCashTips
         Catch ex As Exception
-            ' Any other failure, such as a failed table query or open, returns zero.
+            ' Any other failure, such as a failed table query or open, is passed to the caller.
             GetStateSubjestWagesForSUI = decimal.Zero
+            Throw
         End Try
 
     End Function
