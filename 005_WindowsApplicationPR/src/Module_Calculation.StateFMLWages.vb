@@ -111,6 +111,7 @@ Partial Module Module_Calculation
                                         Dim drEmployeeStatus() As DataRow = dtEmployeeCompanyMax.Select(strCondition, _
                                                                                                         FIELD_NAME_STATUSEFFECTIVEDATESORT)
 
+                                        blnWithZeroPayStatus = False
                                         If Not IsDBNull(drSingleEmployeeZeroPayIncludeStatus(0).Item(FIELD_NAME_WORKSTATUSINCLUDEZEROPAY)) Then blnWithZeroPayStatus = CBool(drSingleEmployeeZeroPayIncludeStatus(0).Item(FIELD_NAME_WORKSTATUSINCLUDEZEROPAY))
 
                                         For intEmployeeWorksMonthsNum As Integer = 0 To drEmployeeStatus.GetUpperBound(0)
