@@ -4,8 +4,8 @@ Imports System.Data.Linq.SqlClient
 Partial Module Module_Calculation
     Friend Function GetMedicareSubjectWagesForEmployee(ByVal strYear As String, ByVal strEmployeeID As String) As Decimal
         ' Both bounds are midnight, and the filters below compare them inclusively.
-        Dim dtStart As Date = Date.Parse("01/01/" & strYear)
-        Dim dtEnd As Date = Date.Parse("12/31/" & strYear)
+        Dim dtStart As Date = Date.Parse("01/01/" & strYear, System.Globalization.CultureInfo.InvariantCulture)
+        Dim dtEnd As Date = Date.Parse("12/31/" & strYear, System.Globalization.CultureInfo.InvariantCulture)
         Dim decData As Decimal = 0
 
         Dim cont As New MyDatabaseContext(g_strConnectionString)
@@ -90,7 +90,9 @@ Partial Module Module_Calculation
 
             Return decData
         Catch ex As Exception
-            ' Any failure returns 0, which looks the same as having no subject wages.
+            ' A failure is shown rather than passed off as zero subject wages. It is not thrown:
+            ' the check's Medicare calculation would catch it and take no Medicare tax at all.
+            MsgBox(ex.Message)
             Return 0
         End Try
     End Function
