@@ -15,7 +15,7 @@ Partial Module Module_Calculation
         Dim mrecsWages As System.Nullable(Of Decimal)
 
         Try
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             db.ObjectTrackingEnabled = False
 
             ' SQL SUM returns NULL when no rows match, so the result is nullable.
@@ -35,10 +35,11 @@ Partial Module Module_Calculation
             End If
 
             GetSDIWagesAmountExept1099ForEmployee = dclResult
+            End Using
 
         Catch ex As Exception
-            ' Errors also return zero, so callers cannot tell a failure from no wages.
-            GetSDIWagesAmountExept1099ForEmployee = 0.0D
+            ' Errors are passed on to the caller, so a failure is not taken for zero wages.
+            Throw
         End Try
 
     End Function
