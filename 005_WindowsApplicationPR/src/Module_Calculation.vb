@@ -15,22 +15,22 @@ Partial Module Module_Calculation
 
                 ' Inclusive date range over unposted regular checks; the nullable cast lets an
                 ' empty match come back as no sum.
-                decResult = (From target In db.Main_CheckRegister
+                decResult = If((From target In db.Main_CheckRegister
                              From targetDed In db.PR_DeductionInformation
                              Where targetDed.PostID = target.Id AndAlso
                              target.CheckType = 2 AndAlso
                              target.GLPosted = 0 AndAlso
                              (target.CheckDate >= datBeginDate AndAlso target.CheckDate <= datEndDate) AndAlso
                              targetDed.IdDescription = idDeduction).
-                             Sum(Function(m) CType(m.targetDed.Amount, Decimal?))
+                             Sum(Function(m) CType(m.targetDed.Amount, Decimal?)), 0D)
 
             End Using
 
             Return decResult
 
         Catch ex As Exception
-            ' Any failure returns 0, the same as no deductions.
-            Return 0D
+            ' Any failure is passed on to the caller rather than reported as no deductions.
+            Throw
         End Try
     End Function
 
@@ -43,14 +43,14 @@ Partial Module Module_Calculation
         If datDateHired.Year = datAsOfDate.Year Then
             datFirstDateForPostVacationAndSick = datDateHired
         Else
-            datFirstDateForPostVacationAndSick = Date.Parse(datDateHired.Month & "/" & datDateHired.Day & "/" & datAsOfDate.Year)
+            datFirstDateForPostVacationAndSick = New Date(datAsOfDate.Year, datDateHired.Month, Min(datDateHired.Day, Date.DaysInMonth(datAsOfDate.Year, datDateHired.Month)))
             ' Strictly later only, so an as-of date on the anniversary falls back a year. Hired
             ' June 10: as-of in August gives June 10 this year; as-of in March gives June 10 last
             ' year.
             If datAsOfDate > datFirstDateForPostVacationAndSick Then
                 datFirstDateForPostVacationAndSick = datFirstDateForPostVacationAndSick
             Else
-                datFirstDateForPostVacationAndSick = Date.Parse(datDateHired.Month & "/" & datDateHired.Day & "/" & (datAsOfDate.Year - 1))
+                datFirstDateForPostVacationAndSick = New Date(datAsOfDate.Year - 1, datDateHired.Month, Min(datDateHired.Day, Date.DaysInMonth(datAsOfDate.Year - 1, datDateHired.Month)))
             End If
         End If
 
