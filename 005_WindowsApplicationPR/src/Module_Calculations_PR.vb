@@ -28,6 +28,7 @@ Partial Module Module_Calculation
 
         ' No matching employee gives Nothing, which skips the whole calculation.
         Dim ExistItem = List_check.FirstOrDefault
+        dctx.Dispose()
         Dim intIndexPayPeriod As Integer = 0
         If Not IsNothing(ExistItem) Then
 
@@ -137,13 +138,13 @@ Partial Module Module_Calculation
                         Dim rows_PR_Vacation() As DataRow
                         Dim rows_PR_Sick() As DataRow
 
-                        strQuery = "EmpID = " & strEmpID
+                        strQuery = "EmpID = '" & strEmpID.Replace("'", "''") & "'"
                         ' rows_PR_Vacation(0) and rows_PR_Sick(0) are read later without a length
                         ' check. Each table must hold a row for this employee, or the handler
                         ' below reports the index error.
                         rows_PR_Vacation = table_PR_Vacation.Select(strQuery)
 
-                        strQuery = "EmpID = " & strEmpID
+                        strQuery = "EmpID = '" & strEmpID.Replace("'", "''") & "'"
                         rows_PR_Sick = table_PR_Sick.Select(strQuery)
 
                         ' Records arrive in ascending AsOfDate order, and each one pulls its
@@ -175,10 +176,10 @@ Partial Module Module_Calculation
                                             intSickUsedTotal += rows_PR_PayInformation(intRow)(3)
                                             If rows_PR_PayType(0)(12) Then
                                                 'Consider confdition to calculate Sick Leave Earned
-                                                If IsNothing(ExistItem.VacationStartAccrualDate) Then
+                                                If IsNothing(ExistItem.SickStartAccrualDate) Then
                                                     intSickAccumulatedTotal += rows_PR_PayInformation(intRow)(3)
                                                     blnAllowSickAccrue = True
-                                                ElseIf CDate((reader(3)).ToString) >= ExistItem.SickStartAccrualDate Then
+                                                ElseIf CDate((reader(1)).ToString) >= ExistItem.SickStartAccrualDate Then
                                                     intSickAccumulatedTotal += rows_PR_PayInformation(intRow)(3)
                                                     blnAllowSickAccrue = True
                                                 End If
@@ -190,7 +191,7 @@ Partial Module Module_Calculation
                                                 If IsNothing(ExistItem.VacationStartAccrualDate) Then
                                                     intVacAccumulatedTotal += rows_PR_PayInformation(intRow)(3)
                                                     blnAllowVacAccrue = True
-                                                ElseIf CDate((reader(5)).ToString) >= ExistItem.VacationStartAccrualDate Then
+                                                ElseIf CDate((reader(1)).ToString) >= ExistItem.VacationStartAccrualDate Then
                                                     intVacAccumulatedTotal += rows_PR_PayInformation(intRow)(3)
                                                     blnAllowVacAccrue = True
                                                 End If
@@ -201,13 +202,13 @@ Partial Module Module_Calculation
                                                 If IsNothing(ExistItem.VacationStartAccrualDate) Then
                                                     intVacAccumulatedTotal += rows_PR_PayInformation(intRow)(3)
                                                     blnAllowVacAccrue = True
-                                                ElseIf CDate(reader(5).ToString) >= ExistItem.VacationStartAccrualDate Then
+                                                ElseIf CDate(reader(1).ToString) >= ExistItem.VacationStartAccrualDate Then
                                                     intVacAccumulatedTotal += rows_PR_PayInformation(intRow)(3)
                                                     blnAllowVacAccrue = True
                                                 End If
 
                                                 'Consider confdition to calculate Sick Leave Earned
-                                                If IsNothing(ExistItem.VacationStartAccrualDate) Then
+                                                If IsNothing(ExistItem.SickStartAccrualDate) Then
                                                     ' For pay types whose column 13 is one of the leave
                                                     ' types, sick accrual counts columns 3, 4 and 5
                                                     ' together, for example 8 + 2 + 1 = 11. Any other
@@ -233,7 +234,7 @@ Partial Module Module_Calculation
                                                         intSickAccumulatedTotal += rows_PR_PayInformation(intRow)(3)
                                                     End If
                                                     blnAllowSickAccrue = True
-                                                ElseIf CDate(reader(7).ToString) >= ExistItem.SickStartAccrualDate Then
+                                                ElseIf CDate(reader(1).ToString) >= ExistItem.SickStartAccrualDate Then
                                                     Select Case rows_PR_PayInformation(intRow)(13)
                                                         Case PayTypeEnum.VacationUsed, PayTypeEnum.SickUsed,
                                                          PayTypeEnum.StateVacation, PayTypeEnum.StateLeave,
