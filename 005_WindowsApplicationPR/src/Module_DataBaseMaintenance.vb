@@ -18,7 +18,7 @@ Module Module_DataBaseMaintenance
         Dim strEmID As String = String.Empty
         Dim strEmName As String = String.Empty
         '-------------------------------------------------------------------------------
-        strEmployeeSelectCommand = "SELECT Emp_No,Child1Income,Child2Income FROM Pay_Man"
+        strEmployeeSelectCommand = "SELECT Emp_No,Dept_No,Emp_Name,ID,Child1Income,Child2Income FROM Pay_Man"
         '-------------------------------------------------------------------------------
         Using sqlConnection As New SqlCeConnection(g_strConnectionString)
             Using sqlCommand As New SqlCeCommand(strEmployeeSelectCommand, sqlConnection)
@@ -80,7 +80,7 @@ Module Module_DataBaseMaintenance
         ' Date.Parse runs outside the Try and uses the current culture. "04/01/" + strYear reads
         ' as 1 April under month-first settings but 4 January under day-first ones. A non-year
         ' strYear throws to the caller.
-        Dim endDate As Date = Date.Parse("03/01/" + strYear)
+        Dim endDate As Date = startDate.AddYears(1)
         '-------------------------------------------------------------------------------
         Dim employeeToEmployeeID As DataRow()
         Dim strEmployeeSelectCommand As String = String.Empty
@@ -93,7 +93,7 @@ Module Module_DataBaseMaintenance
         ' Names are looked up per row from this table, which is loaded once before the loop.
         Dim tableEmployeeDetail As DataTable = QueryDatabaseForTable("Employee", strEmployeeSelectCommand)
         '-------------------------------------------------------------------------------
-        strEmployeeSelectCommand = "Select HistoryDate, Year_Mon, Em_No, Other_Pay1, Other_Pay2,TaxReason From Pay_Basic Where Pay_Basic.HistoryDate > '" + startDate.ToShortDateString() + "' And Pay_Basic.HistoryDate < '" + endDate.ToShortDateString() + "'"
+        strEmployeeSelectCommand = "Select HistoryDate, Year_Mon, Em_No, Other_Pay1, Other_Pay2,TaxReason, change_reason, Retire_date, Title_ID From Pay_Basic Where Pay_Basic.HistoryDate > '" + startDate.ToShortDateString() + "' And Pay_Basic.HistoryDate < '" + endDate.ToShortDateString() + "'"
         Dim dtPay_Basic As DataTable = QueryDatabaseForTable("Pay_Basic", strEmployeeSelectCommand)
         '-------------------------------------------------------------------------------
 
@@ -169,7 +169,7 @@ Module Module_DataBaseMaintenance
         '-------------------------------------------------------------------------------
         Dim startDate As Date = Date.Parse("04/01/" + strYear)
         ' Same culture-dependent parsing as the pay list. A bad strYear throws before the Try.
-        Dim endDate As Date = Date.Parse("03/01/" + strYear)
+        Dim endDate As Date = startDate.AddYears(1)
         '-------------------------------------------------------------------------------
         Dim employeeToEmployeeID As DataRow()
         Dim strEmployeeSelectCommand As String = String.Empty
@@ -217,16 +217,16 @@ Module Module_DataBaseMaintenance
                                 strIncomeReason = sqlDataReader("change_reason")
                                 ' change_reason 20 shows 2号該当 and 21 shows 3号該当. Any other value
                                 ' leaves column 5 empty.
-                                If strIncomeReason = 20 Then
+                                If Not IsDBNull(strIncomeReason) AndAlso strIncomeReason = 20 Then
                                     fg(fg.Rows.Count - 1, 5) = "2号該当"
-                                ElseIf strIncomeReason = 21 Then
+                                ElseIf Not IsDBNull(strIncomeReason) AndAlso strIncomeReason = 21 Then
                                     fg(fg.Rows.Count - 1, 5) = "3号該当"
                                 End If
 
 
                                 ' Only a TaxReason of 2 shows 甲. Any other value writes an empty
                                 ' string to column 6.
-                                If sqlDataReader("TaxReason") = 2 Then
+                                If Not IsDBNull(sqlDataReader("TaxReason")) AndAlso sqlDataReader("TaxReason") = 2 Then
                                     fg(fg.Rows.Count - 1, 6) = "甲"
                                 Else
                                     fg(fg.Rows.Count - 1, 6) = ""
