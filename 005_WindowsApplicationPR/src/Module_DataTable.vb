@@ -114,13 +114,14 @@ Module Module_DataTable
     Friend Sub DeleteAddressInfoByID(ByVal lnID As Long)
         Try
             Dim command As SqlCeCommand
-            Dim connection As SqlCeConnection = New SqlCeConnection(g_strConnectionString)
+            Using connection As SqlCeConnection = New SqlCeConnection(g_strConnectionString)
             command = New SqlCeCommand("Delete from FS_StreetTypes where StreetTypeID = " & lnID, connection)
             connection.Open()
 
             command.ExecuteNonQuery()
 
             connection.Close()
+            End Using
 
         Catch e As Exception
             MsgBox("Can not open connection ! " & e.Message, MsgBoxStyle.Exclamation)
