@@ -69,6 +69,7 @@ Friend Class Module_DatabaseSqlCeAdapter
                 .ExecuteNonQuery()
             End With
         Catch ex As Exception
+            Throw
         Finally
             sqlConnection.Close()
         End Try
