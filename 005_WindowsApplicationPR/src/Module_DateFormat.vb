@@ -86,7 +86,7 @@ Module Module_DateFormat
         End If
 
         If blnCrossYear Then
-            If datDate1.Text.Length > 0 AndAlso datDate2.Text.Length > 0 Then
+            If IsDate(datDate1.Text) AndAlso datDate2.Text.Length > 0 Then
                 If CType(datDate1.Text, Date).Year <= CType(datDate2.Text, Date).Year Then
                     NewValidationPayrollDate = True
                 Else
@@ -94,7 +94,7 @@ Module Module_DateFormat
                 End If
             End If
         Else
-            If datDate1.Text.Length > 0 AndAlso datDate2.Text.Length > 0 Then
+            If IsDate(datDate1.Text) AndAlso datDate2.Text.Length > 0 Then
                 If CType(datDate1.Text, Date).Year = CType(datDate2.Text, Date).Year Then
                     NewValidationPayrollDate = True
                 Else
