@@ -16,18 +16,18 @@ Module Module_EFTPS
         Dim datFirstYearDay As Date = New Date(datFirstDay.Year, 1, 1)
 
         Dim strCommand As String = String.Empty
-        ' The upper bound is exclusive here, so lines dated on datLastDay are not read into dt1 or
-        ' dt2. The employee query below uses an inclusive BETWEEN.
-        strCommand = "SELECT PostDate2 ,DetailsAmountBC ,PartySubjectID ,ProjectID ,IsIdentityDoc FROM GL_LedgerDetails WHERE " &
+        ' The upper bound is inclusive here, so lines dated on datLastDay are read into dt1 and
+        ' dt2. The employee query below also uses an inclusive BETWEEN.
+        strCommand = "SELECT PostDate2 ,DetailsAmountBC ,PartySubjectID ,ProjectID ,IsIdentityDoc ,LedgerID ,LineNumber FROM GL_LedgerDetails WHERE " &
                      "(PostDate2 >= #" & datFirstYearDay.ToShortDateString & "#) " &
-                     "AND (PostDate2 <#" & datLastDay.ToShortDateString & "#) " &
+                     "AND (PostDate2 <=#" & datLastDay.ToShortDateString & "#) " &
                      "AND (LINETYPE = 9)"
 
         Dim dt1 As DataTable = QueryDatabaseForTable("dt1", strCommand)
 
         strCommand = "SELECT DetailsAmountBC, LedgerID ,LineNumber ,PostDate2 ,AccountID, IsAccount, AccountDesc, PartySubjectID, LineType FROM GL_LedgerDetails WHERE " &
                      "(PostDate2 >= #" & datFirstYearDay.ToShortDateString & "#) " &
-                     "AND (PostDate2 <#" & datLastDay.ToShortDateString & "#) "
+                     "AND (PostDate2 <=#" & datLastDay.ToShortDateString & "#) "
 
         Dim dt2 As DataTable = QueryDatabaseForTable("dt2", strCommand)
 
@@ -61,12 +61,14 @@ Module Module_EFTPS
         strCommand = "SELECT EmployeeID FROM PR_Employees AS PRE " &
                      "WHERE (EXISTS " &
                      "(SELECT 1 FROM GL_LedgerDetails AS GL WHERE " &
-                     "(GL.PostDate2 BETWEEN #" & datFirstDay.ToShortDateString & "# AND #" & datLastDay.ToShortDateString & "#) " &
+                     "(GL.PostDate2 BETWEEN @FirstDay AND @LastDay) " &
                      "AND (GL.LINETYPE = 7) AND (GL.IsAccount = 1) AND (GL.PartySubjectID = PRE.EmployeeID) AND (GL.ID = GL.ReferenceID))) " &
                      "ORDER BY EmployeeID"
 
         Using conn As SqlCeConnection = New SqlCeConnection(g_strConnectionString),
             comm As SqlCeCommand = New SqlCeCommand(strCommand, conn)
+            comm.Parameters.AddWithValue("@FirstDay", datFirstDay.Date)
+            comm.Parameters.AddWithValue("@LastDay", datLastDay.Date)
             conn.Open()
 
             Try
@@ -78,7 +80,7 @@ Module Module_EFTPS
                 Using rdrEmployee As SqlCeDataReader = comm.ExecuteReader()
                     While rdrEmployee.Read()
 
-                        strFilterExpression = "PartySubjectID = " & rdrEmployee("EmployeeID").ToString
+                        strFilterExpression = "EmployeeID = " & rdrEmployee("EmployeeID").ToString
                         subjectRow = dt5.Select(strFilterExpression)
 
                         If Not subjectRow.Length = 0 Then
@@ -88,8 +90,10 @@ Module Module_EFTPS
                             ht = New Hashtable : ht1 = New Hashtable
                             ht(0) = 0 : ht1(0) = 0
 
-                            strFilterExpression = "LedgerID = " & rdrEmployee("EmployeeID").ToString
-                            legderDetailsRow = dt1.Select(strFilterExpression, "LineNumber")
+                            strFilterExpression = "PartySubjectID = " & rdrEmployee("EmployeeID").ToString
+                            legderDetailsRow = dt1.Select(strFilterExpression, "PostDate2, LineNumber")
+
+                            blnIsCustomer = False
 
                             If Not IsDBNull(subjectRow(0)(62)) Then
 
@@ -99,7 +103,7 @@ Module Module_EFTPS
 
                             For ln As Integer = 0 To legderDetailsRow.GetUpperBound(0)
 
-                                strFilterExpression = "ParentID = " & legderDetailsRow(ln)(0).ToString
+                                strFilterExpression = "LedgerID = " & legderDetailsRow(ln)("LedgerID").ToString
 
                                 documentRow = dt2.Select(strFilterExpression, "IsAccount DESC")
 
@@ -137,7 +141,7 @@ Module Module_EFTPS
 
                                 ' Lines dated before the period only raise the year-to-date total.
                                 ' They are never added to the period wages.
-                                If legderDetailsRow(ln)(3) < datFirstDay Then
+                                If legderDetailsRow(ln)("PostDate2") < datFirstDay Then
 
                                     ht1(0) += ht2(0)
 
