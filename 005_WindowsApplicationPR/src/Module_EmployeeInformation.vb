@@ -84,7 +84,7 @@ Module Module_EmployeeInformation
                             ' An empty department code skips the lookup and leaves the department
                             ' blank. When several rows match, the first one is used.
                             If objDataReader.Item("department_code").ToString.Length > 0 Then
-                                strQuery1 = "department_code='" & objDataReader.Item("department_code").ToString
+                                strQuery1 = "code_number='" & objDataReader.Item("department_code").ToString & "'"
                                 Dim draFound As DataRow() = dtblMSGCodes.Select(strQuery1)
                                 If Not draFound.Length = 0 Then
                                     strDepartment = CStr(draFound(0)("code_name") & "")
