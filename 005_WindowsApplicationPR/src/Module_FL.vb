@@ -66,7 +66,7 @@ Module Module_FL
         ' Dates are inlined with ToShortDateString, so the query text follows the current
         ' culture's date format.
         strQuery = "SELECT id,employee_id,state,municipality,first_quarter,second_quarter,third_quarter,fourth_quarter," & _
-                   "whaleout,previous_year_excess_amount FROM employee_quarterly_info WHERE effective_date>='" & _
+                   "whaleout,previous_year_excess_amount,effective_date FROM employee_quarterly_info WHERE effective_date>='" & _
                    datYearFirstDay.ToShortDateString & _
                    "' AND effective_date<='" & datQuarterLastDay.ToShortDateString & "'"
 
@@ -122,8 +122,8 @@ Module Module_FL
 
         objSecurity = New WELSANOR.MainSecurityManager
 
-        strQuery = "SELECT SUM(paid_hours),employee_id,pay_period_end_date FROM employee_payroll_info_hours WHERE pay_period_end_date>='" & datQuarterFirstDay.ToShortDateString & _
-                     "' AND pay_period_end_date<='" & datQuarterLastDay.ToShortDateString & "'"
+        strQuery = "SELECT SUM(paid_hours),employee_id,MAX(pay_period_end_date) FROM employee_payroll_info_hours WHERE pay_period_end_date>='" & datQuarterFirstDay.ToShortDateString & _
+                     "' AND pay_period_end_date<='" & datQuarterLastDay.ToShortDateString & "' GROUP BY employee_id"
 
         Using objConnection As New SqlCeConnection(Utility.g_strConnectionString)
 
@@ -135,7 +135,7 @@ Module Module_FL
 
                         Do While objDataReader.Read ' Read all available data
 
-                            strEmployeeID = "employee_id='" & objDataReader.Item("employee_id").ToString
+                            strEmployeeID = "employee_id='" & objDataReader.Item("employee_id").ToString & "'"
 
                             rowEmployees = dtblPaidMonthSetup.Select(strEmployeeID)
 
@@ -148,21 +148,22 @@ Module Module_FL
                                     decFlMonthlyConsiderAmount = 0D
                                     decFlPrevTotalAmount = 0D
                                     decFlTotalAmount = 0D
+                                    blnPreviousQuarterExcess = False
                                     strMSGCode = IIf(Not IsDBNull(rowEmployees(0)(4)), rowEmployees(0)(4), "")
 
-                                    strEmployeeIncomeID = "employee_id='" & objDataReader.Item("employee_id").ToString
+                                    strEmployeeIncomeID = "employee_id='" & objDataReader.Item("employee_id").ToString & "'"
 
                                     rowIncomeInfo = dtblQuarterlyInfo.Select(strEmployeeIncomeID, "effective_date ASC")
 
 
                                     ' blnPreviousQuarterExcess is set only when column 62 holds a
-                                    ' value. Otherwise it keeps the value left by the previous
+                                    ' value. Otherwise it stays False, as reset above for each
                                     ' employee.
                                     If Not IsDBNull(rowEmployees(0)(62)) Then blnPreviousQuarterExcess = rowEmployees(0)(62)
 
                                     For intEachEmployee = 0 To rowIncomeInfo.GetUpperBound(0)
 
-                                        strEmployeeIncomeID = "employee_id='" & rowIncomeInfo(intEachEmployee)(0).ToString
+                                        strEmployeeIncomeID = "employee_id='" & rowIncomeInfo(intEachEmployee)(0).ToString & "'"
 
                                         rowQuarterInfo = dtblQuarterlyIncome.Select(strEmployeeIncomeID, "effective_date")
 
@@ -172,7 +173,7 @@ Module Module_FL
 
                                             If CBool(rowQuarterInfo(intEachIncome)(20)) Then
 
-                                                strEmployeeIncomeID = "id='" & rowQuarterInfo(intEachIncome)(19).ToString
+                                                strEmployeeIncomeID = "id='" & rowQuarterInfo(intEachIncome)(19).ToString & "'"
 
                                                 rowSetupInfo = dtblQuarterlyIndividualInfo.Select(strEmployeeIncomeID)
 
@@ -183,7 +184,7 @@ Module Module_FL
                                                 End If
                                             Else
 
-                                                strEmployeeIncomeID = "id='" & rowQuarterInfo(intEachIncome)(19).ToString
+                                                strEmployeeIncomeID = "id='" & rowQuarterInfo(intEachIncome)(19).ToString & "'"
 
                                                 rowSetupInfo = dtblAggregate.Select(strEmployeeIncomeID)
 
@@ -201,7 +202,7 @@ Module Module_FL
                                         ' Entries dated before the quarter only raise the prior
                                         ' total. Entries inside the quarter add to the quarter
                                         ' total and, up to the limit, to the amount in column 6.
-                                        If rowIncomeInfo(intEachEmployee)(3) < datQuarterFirstDay Then
+                                        If rowIncomeInfo(intEachEmployee)(10) < datQuarterFirstDay Then
                                             decFlPrevTotalAmount = decFlPrevTotalAmount + decFlAmount
 
                                         Else
