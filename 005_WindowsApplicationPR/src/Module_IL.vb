@@ -29,10 +29,10 @@ Module Module_IL
                       & "salary_employee.MSG_EmployeeName, salary_employee.OUID, salary_employee.EmployeeName " _
                       & "FROM salary_report_timeentrydetail INNER JOIN " _
                       & "salary_employee ON salary_report_timeentrydetail.EmployeeID = salary_employee.EmployeeID " _
-                      & "WHERE (salary_report_timeentrydetail.TransDate >= N'" & datFirstDay.ToShortDateString & "') " _
-                      & "AND (salary_report_timeentrydetail.TransDate <= N'" & datLastDay.ToShortDateString & "') "
+                      & "WHERE (salary_report_timeentrydetail.TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
+                      & "AND (salary_report_timeentrydetail.TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') "
 
-        ' Dates go into the SQL as text in the current culture's short date format. Both ends of
+        ' Dates go into this SQL as text in an invariant year-month-day form. Both ends of
         ' the range are inclusive.
         Dim dt_report_timeentrydetail As DataTable = QueryDatabaseForTable("salary_report_timeentrydetail", dtWhere)
 
@@ -168,10 +168,9 @@ Module Module_IL
                                                 strEmpInfo = "Adv_PayInfoID = " & datAdvPayInfo(lngCnt).Item(19).ToString
                                                 datIncludeInfo = dt_report_il.Select(strEmpInfo)
 
-                                                ' Index 0 requires at least one matching row. An
-                                                ' empty match throws, which ends the whole read at
-                                                ' the Catch below.
-                                                If CBool(datIncludeInfo(0).Item(4)) Then
+                                                ' Index 0 is read only when at least one row
+                                                ' matches, so an empty match adds nothing.
+                                                If datIncludeInfo.Length <> 0 AndAlso CBool(datIncludeInfo(0).Item(4)) Then
                                                     dblAmount += datAdvPayInfo(lngCnt).Item(11)
                                                 End If
                                             Else
@@ -300,7 +299,7 @@ Module Module_IL
             Using cmd As New SqlServerCe.SqlCeCommand(strWhere, cn)
                 cmd.Parameters.AddWithValue("@First", datQuarterFirstDay)
                 cmd.Parameters.AddWithValue("@Last", datQuarterLastDay)
-                ' The Catch is empty, so any error ends the loop silently. The grid and
+                ' Any error ends the loop and its message is shown. The grid and
                 ' decTotalAmount keep whatever was added before it.
                 Try
                     cn.Open()
@@ -328,6 +327,7 @@ Module Module_IL
                                     strEMP_INFO = "EmployeeNum = " & dr.Item("employeenum").ToString
                                     datReportTransaction = dt_report_transaction.Select(strEMP_INFO, "paycodeid")
 
+                                    bolBoardMember = False
                                     If Not IsDBNull(datRow1(0).Item(62)) Then
                                         bolBoardMember = CBool(datRow1(0).Item(62))
                                     End If
@@ -395,7 +395,7 @@ Module Module_IL
                     End Using
 
                 Catch ex As Exception
-
+                    MsgBox(ex.Message)
                 Finally
                     cn.Close()
                 End Try
@@ -410,29 +410,32 @@ Module Module_IL
     Friend Sub OpenForm_IL_Schedule_P()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frmIL_Schedule_P As New IL_Schedule_P
+        Using frmIL_Schedule_P As New IL_Schedule_P
 
-        If frmIL_Schedule_P.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            If frmIL_Schedule_P.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
-        End If
+            End If
+        End Using
     End Sub
     Friend Sub OpenForm_IL_Schedule_P_21()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frmIL_Schedule_P_21 As New IL_Schedule_P_21
+        Using frmIL_Schedule_P_21 As New IL_Schedule_P_21
 
-        If frmIL_Schedule_P_21.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            If frmIL_Schedule_P_21.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
-        End If
+            End If
+        End Using
     End Sub
     Friend Sub OpenForm_IL_Schedule_P_24()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frmIL_Schedule_P_24 As New IL_Schedule_P_24
+        Using frmIL_Schedule_P_24 As New IL_Schedule_P_24
 
-        If frmIL_Schedule_P_24.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            If frmIL_Schedule_P_24.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
-        End If
+            End If
+        End Using
     End Sub
 
 #End Region
