@@ -203,6 +203,7 @@ Module Module_KS
         ' This value caps each employer's taxable wages for the year.
         Dim dblSUI_TaxableWageBase As Decimal = Module_Main.GetStateSetupInfo(g_Year, status, 2)
         Dim mySecurity As WELSANOR.MainSecurityManager
+        Dim setEmployersDone As New HashSet(Of String)
         mySecurity = New WELSANOR.MainSecurityManager
 
         '
@@ -232,6 +233,7 @@ Module Module_KS
                         ' Each row is one quarter payroll with StatusPayroll=1, joined to its
                         ' employee tax rows. The employer is found by EmployerIDLink.
                         While dbReader.Read()
+                            If Not setEmployersDone.Add(dbReader("EmployerIDLink").ToString()) Then Continue While
                             strRowFilter = "RecordKey=" & dbReader("EmployerIDLink").ToString()
                             Dim rowEmployer() As DataRow = dt_Employer.Select(strRowFilter)
                             If rowEmployer.Length <> 0 Then
@@ -248,6 +250,7 @@ Module Module_KS
                                     ' Sorting by PayDatePayroll makes the cap apply to payrolls in
                                     ' date order.
                                     Dim rowPayroll() As DataRow = dt_EmployerPayroll.Select(strRowFilter, "PayDatePayroll")
+                                    hasOwner = False
                                     If Not IsDBNull(rowEmployer(0)(62)) Then
                                         hasOwner = rowEmployer(0)(62)
                                     End If
@@ -347,6 +350,7 @@ Module Module_KS
                         End While
                     End Using
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                 Finally
                     dbConnection.Close()
                 End Try
