@@ -42,8 +42,8 @@ Module Module_ME
             Return withheld
 
         Catch ex As Exception
-            ' Any error returns 0, which looks the same to the caller as nothing withheld.
-            Return 0
+            ' Any error is passed on to the caller, so it is not taken as nothing withheld.
+            Throw
         End Try
 
 
