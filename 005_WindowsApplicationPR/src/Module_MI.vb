@@ -71,7 +71,7 @@ Module Module_MI
         ' One security manager is reused for every decryption in the loop.
         mysecurity = New WELSANOR.MainSecurityManager
 
-        strSQL = "Select [provider_key] from [40_table1028] where drvcol_maxmin_to_date between '" & datQuarterFirstDay.ToShortDateString & "' and '" &
+        strSQL = "Select distinct [provider_key] from [40_table1028] where drvcol_maxmin_to_date between '" & datQuarterFirstDay.ToShortDateString & "' and '" &
             datQuarterLastDay.ToShortDateString & "'"
         Using mycon As New SqlCeConnection(g_strConnectionString)
             Using mycmd As New SqlCeCommand(strSQL, mycon)
@@ -100,6 +100,7 @@ Module Module_MI
                                     'find registrant by provider key
                                     dr1028as = dt1028.Select(strTemp, "request_key DESC")
 
+                                    blnIsEnrollmentReCredential = False
                                     If Not IsDBNull(dr1028s(0)(62)) Then _
                                         blnIsEnrollmentReCredential = dr1028s(0)(62)
 
@@ -124,7 +125,7 @@ Module Module_MI
                                                 ' Column 19 of the provider row must be true in both
                                                 ' branches; a set re-credential flag skips the
                                                 ' per-registrant check but not this one.
-                                                If CBool(dr1028s(0)(19)) AndAlso (blnIsEnrollmentReCredential Or drLobBasic(0)(5)) Then
+                                                If CBool(dr1028s(0)(19)) AndAlso (blnIsEnrollmentReCredential OrElse (drLobBasic.Length > 0 AndAlso drLobBasic(0)(5))) Then
                                                     decRegAmount += drcaqh(y2)(11)
                                                 End If
                                             Else
@@ -133,8 +134,8 @@ Module Module_MI
                                                 drLobBasic = dt28_doctowork.Select(strTemp)
                                                 ' Only the value 2 in column 1 clears blnToSubmit;
                                                 ' any other value sets it.
-                                                blnToSubmit = IIf(drLobBasic(0)(1) = 2, False, True)
-                                                If CBool(dr1028s(0)(19)) AndAlso (blnIsEnrollmentReCredential Or drLobBasic(0)(7) = blnToSubmit) Then
+                                                If drLobBasic.Length > 0 Then blnToSubmit = IIf(drLobBasic(0)(1) = 2, False, True)
+                                                If CBool(dr1028s(0)(19)) AndAlso (blnIsEnrollmentReCredential OrElse (drLobBasic.Length > 0 AndAlso drLobBasic(0)(7) = blnToSubmit)) Then
                                                     decRegAmount += drcaqh(y2)(11)
                                                 End If
                                             End If
