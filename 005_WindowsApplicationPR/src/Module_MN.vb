@@ -148,6 +148,7 @@ Module Module_MN
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Module
