@@ -44,14 +44,14 @@ Module Module_MO
         Dim cmd As SqlCeCommand
         Dim dr As SqlCeDataReader
 
-        ' Dates go into the SQL text as short date strings, so their format follows the current
-        ' culture.
-        strSQL = "Select * From tblMODES_Master Where db_date_accompanied >= '" & datQuarterFirstDay.ToShortDateString _
-                    & "' and db_date_accompanied <= '" & datQuarterLastDay.ToShortDateString & "';"
+        ' Dates go into the SQL text as yyyy-MM-dd strings, so their format does not follow the
+        ' current culture.
+        strSQL = "Select * From tblMODES_Master Where db_date_accompanied >= '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) _
+                    & "' and db_date_accompanied <= '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "';"
         dtMO_Master = QueryDatabaseForTable("tblMODES_Master", strSQL)
 
-        strSQL = "Select * From tblPM2018 Where date_paid >= '" & datQuarterFirstDay.ToShortDateString _
-                    & "' and date_paid <= '" & datQuarterLastDay.ToShortDateString & "';"
+        strSQL = "Select * From tblPM2018 Where date_paid >= '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) _
+                    & "' and date_paid <= '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "';"
         dtPM2018Table = QueryDatabaseForTable("tblPM2018", strSQL)
 
         ' These tables are loaded whole so that later lookups run in memory through
@@ -79,8 +79,8 @@ Module Module_MO
 
         ' Same quarter filter as dtMO_Master. This pass reads the rows one at a time, and each can
         ' give at most one report line.
-        strSQL = "Select * From tblMODES_Master Where db_date_accompanied >= '" & datQuarterFirstDay.ToShortDateString _
-                    & "' and db_date_accompanied <= '" & datQuarterLastDay.ToShortDateString & "';"
+        strSQL = "Select * From tblMODES_Master Where db_date_accompanied >= '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) _
+                    & "' and db_date_accompanied <= '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "';"
         cn = New SqlCeConnection(Utility.g_strConnectionString)
 
         Using cn
@@ -114,13 +114,14 @@ Module Module_MO
                                     strKey = "db_key_side_value <>" & dr("db_key").ToString
                                     drsAME_Result = dtMO_Master.Select(strKey, "mode_number")
 
+                                    blnNotApplicablePOCL = False
                                     If Not IsDBNull(drsMODES(0)(62)) Then
                                         blnNotApplicablePOCL = drsMODES(0)(62)
                                     End If
 
                                     For intCounter As Integer = 0 To drsAME_Result.GetUpperBound(0)
                                         'use its own date_paid to obtain its rate
-                                        strKey = "date_paid = " & drsAME_Result(intCounter)(0).ToString
+                                        strKey = "date_paid = #" & CDate(drsAME_Result(intCounter)(0)).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
 
                                         drs2018 = dtPM2018Table.Select(strKey, "date_paid")
 
@@ -134,11 +135,10 @@ Module Module_MO
                                                 strKey = "mode_number = " & drs2018(intIndex)(19).ToString
                                                 drsMEPO = dtPOCLTable.Select(strKey)
 
-                                                ' Or does not short-circuit, so drsMEPO(0) is read
-                                                ' even when blnNotApplicablePOCL is True. An empty
-                                                ' match throws, which ends the read through the
-                                                ' Catch.
-                                                If drsMODES(0)(19) AndAlso (blnNotApplicablePOCL Or drsMEPO(0)(5)) Then
+                                                ' OrElse skips drsMEPO(0) when blnNotApplicablePOCL
+                                                ' is True. An empty match otherwise leaves the
+                                                ' entry uncounted.
+                                                If drsMODES(0)(19) AndAlso (blnNotApplicablePOCL OrElse (drsMEPO.Length <> 0 AndAlso drsMEPO(0)(5))) Then
                                                     decAmountPerMODE += drs2018(intIndex)(11)
                                                 End If
                                             Else
@@ -148,8 +148,8 @@ Module Module_MO
                                                 ' A column 1 value of 2 gives False, and any other
                                                 ' value gives True. The entry counts when column 7
                                                 ' equals it, e.g. 2 with False, or 1 with True.
-                                                blnBarred = IIf(drsMEPO(0)(1) = 2, False, True)
-                                                If drsMODES(0)(19) AndAlso (blnNotApplicablePOCL Or (drsMEPO(0)(7) = blnBarred)) Then
+                                                If drsMEPO.Length <> 0 Then blnBarred = IIf(drsMEPO(0)(1) = 2, False, True)
+                                                If drsMODES(0)(19) AndAlso (blnNotApplicablePOCL OrElse (drsMEPO.Length <> 0 AndAlso drsMEPO(0)(7) = blnBarred)) Then
                                                     decAmountPerMODE += drs2018(intIndex)(11)
                                                 End If
                                             End If
