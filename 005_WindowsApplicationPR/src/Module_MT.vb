@@ -44,6 +44,7 @@ Module Module_MT
 
         Dim strFEIN As String
         Dim bPayoff As Boolean
+        Dim htReported As New Hashtable
 
         ' The grids are emptied first so that a rerun does not append to an earlier result.
         fg1.Clear(ClearFlags.Content)
@@ -58,8 +59,8 @@ Module Module_MT
 
 
         strQuery = String.Empty
-        strQuery = "SELECT *, '0' as PrevQtrFactor FROM tblPayroll WHERE (((tblPayroll.StatePayroll)= '" + datFirstDateOfYear.ToShortDateString + _
-                   "')  AND ((tblPayroll.UIFactor)= '5') AND  ((tblPayroll.Type)= 'EI') AND (tblPayroll.FEIN = '" + datQuarterLastDay.ToShortDateString + _
+        strQuery = "SELECT *, '0' as PrevQtrFactor FROM tblPayroll WHERE (((tblPayroll.StartDate)>= '" + datFirstDateOfYear.ToShortDateString + _
+                   "')  AND ((tblPayroll.UIFactor)= '5') AND  ((tblPayroll.Type)= 'EI') AND (tblPayroll.StartDate <= '" + datQuarterLastDay.ToShortDateString + _
                    "') and DateToDelete is null) order by tblPayroll.CompanyName,tblPayroll.FEIN,tblPayroll.StartDate "
 
 
@@ -113,8 +114,8 @@ Module Module_MT
                 Try
 
                     ' There is one pass per wage line of the quarter. The employee row is found by
-                    ' LineNumber in tblPrevMAX and skipped when it is absent or belongs to another
-                    ' state.
+                    ' LineNumber in tblPrevMAX and skipped when it is absent, belongs to another
+                    ' state or was already reported.
                     Using dr As SqlCeDataReader = comm.ExecuteReader()
 
                         Do While dr.Read()
@@ -122,7 +123,8 @@ Module Module_MT
                             drEmp = dtPrevQuarterWage.Select(strSelect)
 
                             If drEmp.Length <> 0 Then
-                                If drEmp(0)(51) = strDev Then
+                                If drEmp(0)(51) = strDev AndAlso Not htReported.ContainsKey(dr("BadgeNumber").ToString) Then
+                                    htReported(dr("BadgeNumber").ToString) = True
 
                                     ' The cap totals restart for each employee. decWBMaxOfEE holds
                                     ' year-to-date wages counted against the cap, decWBMaxOfER the
@@ -138,6 +140,8 @@ Module Module_MT
                                     drCurrentQuarterWage = dtCode.Select(strSelect, "")
                                     If Not IsDBNull(drEmp(0)(62)) Then
                                         bPayoff = drEmp(0)(62)
+                                    Else
+                                        bPayoff = False
                                     End If
 
                                     For i As Integer = 0 To drCurrentQuarterWage.GetUpperBound(0)
