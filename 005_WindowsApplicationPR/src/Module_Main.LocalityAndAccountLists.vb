@@ -135,12 +135,12 @@ Partial Module Module_Main
 
             Try
                 Using rdr As SqlCeDataReader = sqlCommand.ExecuteReader()
-                    While rdr.Read()
-                        cmbBox.DataSource = rdr.AsQueryable
+                    Dim dt As New System.Data.DataTable()
+                    dt.Load(rdr)
+                    cmbBox.DataSource = dt
 
-                        cmbBox.DisplayMember = "Year_Number"
-                        cmbBox.ValueMember = "Id"
-                    End While
+                    cmbBox.DisplayMember = "Year"
+                    cmbBox.ValueMember = "Id"
                 End Using
             Catch ex As Exception
 
