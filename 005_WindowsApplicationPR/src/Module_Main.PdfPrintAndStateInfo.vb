@@ -126,7 +126,7 @@ Partial Module Module_Main
 				Case "Colorado", "Florida", "Idaho", "Kansas", "Maryland", "Minnesota", "North Carolina", "Tennessee", "State_Placeholder_01", "State_Placeholder_02", "State_Placeholder_03", "State_Placeholder_04"
 					_intPos = 5
 
-				Case "South Caroline", "Utah", "State_Placeholder_05", "State_Placeholder_06", "State_Placeholder_07", "State_Placeholder_08"
+				Case "South Carolina", "South Caroline", "Utah", "State_Placeholder_05", "State_Placeholder_06", "State_Placeholder_07", "State_Placeholder_08"
 					_intPos = 6
 
 				Case "Virginia", "New Jersey", "State_Placeholder_09", "State_Placeholder_10", "State_Placeholder_11", "State_Placeholder_12"
