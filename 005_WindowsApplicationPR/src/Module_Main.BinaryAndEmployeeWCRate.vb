@@ -94,7 +94,7 @@ Partial Module Module_Main
             ' Writes nothing when no employee matched.
             db.SubmitChanges()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
