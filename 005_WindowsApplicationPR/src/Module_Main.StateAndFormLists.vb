@@ -249,6 +249,7 @@ Partial Module Module_Main
                         Loop
                     End Using
                 Catch exp As Exception
+                    MessageBox.Show(exp.Message)
                 Finally
                     Conn.Close()
                 End Try
