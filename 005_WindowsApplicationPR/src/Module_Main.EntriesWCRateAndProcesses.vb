@@ -50,13 +50,14 @@ Partial Module Module_Main
             db.SubmitChanges()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
 
     Friend Sub GetEmployersRates(ByRef cmbBox As ComboBox)
 
+        cmbBox.DataSource = Nothing
         cmbBox.Items.Clear()
 
         ' New database connection
@@ -77,6 +78,7 @@ Partial Module Module_Main
 
     Friend Sub GetEmployersPayrollRates(ByRef cmbBox As ComboBox)
 
+        cmbBox.DataSource = Nothing
         cmbBox.Items.Clear()
 
         ' New database connection
@@ -134,11 +136,12 @@ Partial Module Module_Main
 
         Else
             ' Open/Close Pdf Viewer window
-            Dim f As New PR_PdfView
-            f.fileName = strFile
-            If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Using f As New PR_PdfView
+                f.fileName = strFile
+                If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            End If
+                End If
+            End Using
         End If
 
     End Sub
