@@ -26,7 +26,7 @@ Partial Module Module_Main
 
             ' Matches on encrypted text, so stored values must use the same encryption; Nothing
             ' becomes empty and quotes are doubled.
-            blnIfExist = CBool(objDatabaseSqlCeAdapter.QueryDBForScalar("SELECT EXISTS(SELECT * FROM PRMaster WHERE PRMaster.bytSSN = '" + If(strSSNtemp, "").Replace("'", "''") + "')"))
+            blnIfExist = CBool(objDatabaseSqlCeAdapter.QueryDBForScalar("SELECT COUNT(*) FROM PR_EmployeeInfo WHERE PR_EmployeeInfo.SSN = '" + If(strSSNtemp, "").Replace("'", "''") + "'"))
 
             Return blnIfExist
 
