@@ -8,11 +8,13 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_Main
     'Void Check
     Friend Sub VoidCheckInfo(ByVal id As String)
-        ' Each SubmitChanges below commits on its own, so an exception after the first one leaves
-        ' the pay lines already deleted.
+        ' The SubmitChanges calls below share one transaction, so an exception part way through
+        ' leaves none of the changes applied.
         Dim ctx As MyDatabaseContext
         Try
             ctx = New MyDatabaseContext(g_strConnectionString)
+            ctx.Connection.Open()
+            ctx.Transaction = ctx.Connection.BeginTransaction()
             Dim getCheckRegister As Main_CheckRegister = (From p In ctx.Main_CheckRegister
                                       Where p.Id = id).First
             If Not IsNothing(getCheckRegister) Then
@@ -30,7 +32,10 @@ Partial Module Module_Main
                 getCheckRegister.CheckVoid = True
                 ctx.SubmitChanges()
             End If
+            ctx.Transaction.Commit()
+            ctx.Connection.Close()
         Catch ex As Exception
+            If ctx IsNot Nothing Then ctx.Connection.Close()
             ' Any exception, including First finding no check with this id, ends here as a
             ' warning; the caller is not told it failed.
             AMEMessageBoxShow(0, ex.Message)
