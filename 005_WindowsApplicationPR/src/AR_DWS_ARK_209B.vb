@@ -112,13 +112,25 @@ Friend Class AR_DWS_ARK_209B
         TextBox22.Text = "0" 'Affidavit Penalty Due
         TextBox23.Text = "0" 'Late Report Penalty Due
 
-        ' Both totals are a copy of the tax, not a sum, so amounts entered in TextBox21–23 are not
-        ' included.
+        ' Both totals start as the tax, since TextBox21–23 start at 0. AmountDue_TextChanged adds
+        ' the amounts entered there.
         TextBox24.Text = TextBox20.Text
         TextBox25.Text = TextBox20.Text
 
         AddEmployeeSUIInfo()
 
+    End Sub
+    ''' <summary>
+    ''' Interest and penalties entered in TextBox21–23 are added to the tax in both totals. Text
+    ''' that is not an amount leaves the totals as they are.
+    ''' </summary>
+    Private Sub AmountDue_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox21.TextChanged, TextBox22.TextChanged, TextBox23.TextChanged
+        Dim decTax, decInterest, decAffidavit, decLate As Decimal
+        If Decimal.TryParse(TextBox20.Text, decTax) AndAlso Decimal.TryParse(TextBox21.Text, decInterest) AndAlso
+           Decimal.TryParse(TextBox22.Text, decAffidavit) AndAlso Decimal.TryParse(TextBox23.Text, decLate) Then
+            TextBox24.Text = FormatNumber(decTax + decInterest + decAffidavit + decLate, 2)
+            TextBox25.Text = TextBox24.Text
+        End If
     End Sub
     ''' <summary>
     ''' Fills the rate as a percentage (TextBox19) and as a fraction (TextBox11) for the year and
@@ -273,7 +285,7 @@ Friend Class AR_DWS_ARK_209B
             C1PdfDocument1.DrawString(FormatNumber(Decimal.Parse(TextBox18.Text), 2).ToString.Replace("$", ""), titleFont, Brushes.Black, rectPrintRect, drawFormat)
 
             rectPrintRect.Y = intTop + (TextBox19.Location.Y * pdfVerticalScale)
-            C1PdfDocument1.DrawString(FormatNumber(Decimal.Parse(TextBox19.Text), 2).ToString.Replace("$", ""), titleFont, Brushes.Black, rectPrintRect, drawFormat)
+            C1PdfDocument1.DrawString(FormatNumber(Decimal.Parse(TextBox19.Text), 3).ToString.Replace("$", ""), titleFont, Brushes.Black, rectPrintRect, drawFormat)
 
             rectPrintRect.Y = intTop + (TextBox20.Location.Y * pdfVerticalScale)
             C1PdfDocument1.DrawString(FormatNumber(Decimal.Parse(TextBox20.Text), 2).ToString.Replace("$", ""), titleFont, Brushes.Black, rectPrintRect, drawFormat)
