@@ -283,6 +283,8 @@ Friend Class AZ_A1_APR_18
             If File.Exists(PdfFile) Then
                 My.Computer.FileSystem.DeleteFile(PdfFile)
             End If
+            f11.Dispose()
+            f9.Dispose()
         End Try
     End Sub
 End Class
