@@ -154,7 +154,8 @@ Friend Class AZ_A1_R_18
                     img = My.Resources._23_AZ_A1_R
                 Case Is = 2022
                     img = My.Resources._22_AZ_A1_R
-                Case Is = 2021
+                Case Else
+                    ' Other years print on the 2021 image the screen shows for them.
                     img = My.Resources._21_AZ_A1_R
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
@@ -301,6 +302,8 @@ Friend Class AZ_A1_R_18
             If File.Exists(s1) Then
                 My.Computer.FileSystem.DeleteFile(s1)
             End If
+            tmpFont.Dispose()
+            tmpFont2.Dispose()
         End Try
     End Sub
 
