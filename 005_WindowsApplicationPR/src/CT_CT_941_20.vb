@@ -236,6 +236,8 @@ Partial Class CT_CT_941_20
             ' This also runs after StartAndWaitProcess returns, so that call must not return while
             ' the viewer still needs the file.
             If File.Exists(strClonePDFFilePath) = True Then My.Computer.FileSystem.DeleteFile(strClonePDFFilePath)
+            drawFont.Dispose()
+            drawFontSmall.Dispose()
         End Try
 
     End Sub
