@@ -155,10 +155,10 @@ Partial Class FL_RT6_RT6A_27
             strTempMICR = strTempMICR & Space(1) & "{"
             strTempOCR = "0"
         Else
-            ' strAccountID must be numeric text; a dash or a letter makes Convert.ToDecimal throw,
-            ' and this runs from Load. Format pads to nine digits, so "12345" becomes "000012345";
-            ' longer numbers keep all their digits.
-            strAccountID = Format(Convert.ToDecimal(strAccountID), "000000000")
+            ' Dashes are dropped first; any other non-numeric text such as a letter makes
+            ' Convert.ToDecimal throw, and this runs from Load. Format pads to nine digits, so
+            ' "12345" becomes "000012345"; longer numbers keep all their digits.
+            strAccountID = Format(Convert.ToDecimal(strAccountID.Replace("-", "")), "000000000")
 
             strTempMICR = strTempMICR & Space(1) & "A" & strAccountID
             strTempOCR = "7" & strAccountID
