@@ -144,6 +144,8 @@ Friend Class GA_G_1003
 
             MsgBox("Print Preview Error : " & Excep.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
+            G_F1003_BaseFont.Dispose()
+            G_F1003_BaseFont10.Dispose()
             'CheckFile is existed or not.
             If IO.File.Exists(l_TempPDFfilename) Then
                 ' This runs after an error too, so the PDF is removed whether or not printing
