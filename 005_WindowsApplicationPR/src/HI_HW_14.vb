@@ -51,7 +51,7 @@ Friend Class HI_HW_14
 
     Private Sub CalculateReport()
         Dim tmpDateBegin, tmpDateEnd As Date
-        Dim curTotalWage As Single
+        Dim curTotalWage As Decimal
         Dim i As Integer
         i = 0
         ' Cleared first so that, if a lookup throws, the previous period's figures are not left in
@@ -278,6 +278,10 @@ Friend Class HI_HW_14
             If IO.File.Exists(rptFileName) Then
                 My.Computer.FileSystem.DeleteFile(rptFileName)
             End If
+            sf.Dispose()
+            fontTitle.Dispose()
+            fontContent.Dispose()
+            fontTotal.Dispose()
         End Try
     End Sub
 
