@@ -239,6 +239,9 @@ Partial Class HI_HW_14_19
             If System.IO.File.Exists(strReportFullName) Then
                 My.Computer.FileSystem.DeleteFile(strReportFullName)
             End If
+            Font12.Dispose()
+            SmallFont.Dispose()
+            boldFont.Dispose()
         End Try
     End Sub
 #End Region
