@@ -182,6 +182,9 @@ Friend Class HI_HW_3
             ' This runs in Finally after StartAndWaitProcess, so the temporary file is removed on
             ' success and on failure.
             If System.IO.File.Exists(fpath3) Then My.Computer.FileSystem.DeleteFile(fpath3)
+            font9.Dispose()
+            font8.Dispose()
+            sf.Dispose()
         End Try
     End Sub
 
