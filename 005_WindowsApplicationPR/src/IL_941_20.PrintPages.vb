@@ -11,6 +11,9 @@ Partial Class IL_941_20
    ''' those slots must hold a TextBox.
    ''' </summary>
    Dim myTaxInfoTextBoxArray(), myTextBoxArray1(), myTextBoxArray2(), myTextBoxArray3() As System.Windows.Forms.TextBox
+   ''' <summary>The fonts and formats the pages draw with. The PDF reads them until its Save, so
+   ''' ActPrint_Click disposes them after it.</summary>
+   Private ReadOnly printResources As New List(Of IDisposable)
 
     Friend WithEvents C1PictureBox1 As C1.Win.C1Input.C1PictureBox
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
@@ -44,9 +47,11 @@ Partial Class IL_941_20
       Dim ff2 As New Font("Arial", 8)
       Dim ff3 As New Font("Arial", 12)
       Dim bounds As RectangleF
+      Dim dblAmount As Double
       Dim fmt As New StringFormat
       Dim x As Integer = 0
       Dim y As Integer = 0
+      printResources.AddRange(New IDisposable() {ff, ff2, ff3, fmt})
 
       bounds = C1PdfDocument1.PageRectangle
       Try
@@ -169,9 +174,9 @@ Partial Class IL_941_20
          If myTaxInfoTextBoxArray(0).TextLength > 0 Then
             bounds.Y = y + myTaxInfoTextBoxArray(0).Location.Y * TopMargin
             bounds.X = x + myTaxInfoTextBoxArray(0).Location.X * LeftMargin
-            ' For example, "1234.5" becomes "1,234.50" and then "1234.50". Non-numeric text makes
-            ' Double.Parse throw, and the rest of the page is skipped.
-            Me.C1PdfDocument1.DrawString(FormatNumber(Double.Parse(myTaxInfoTextBoxArray(0).Text), 2).ToString.Replace(",", ""), ff, Brushes.Black, bounds, fmt)
+            ' For example, "1234.5" becomes "1,234.50" and then "1234.50". Text that is not a
+            ' number is printed as it is.
+            Me.C1PdfDocument1.DrawString(If(Double.TryParse(myTaxInfoTextBoxArray(0).Text, dblAmount), FormatNumber(dblAmount, 2).ToString.Replace(",", ""), myTaxInfoTextBoxArray(0).Text), ff, Brushes.Black, bounds, fmt)
          End If
 
          '''''''''''''''''''''''''Handle ALL COMPUTATION TEXTBOXES
@@ -196,11 +201,13 @@ Partial Class IL_941_20
       Dim ff2 As New Font("Arial", 8)
       Dim bounds As RectangleF
       Dim fmt As StringFormat
+      Dim dblAmount As Double
       Dim x As Integer = 0
       Dim y As Integer = 0
 
       bounds = C1PdfDocument1.PageRectangle
       fmt = New StringFormat()
+      printResources.AddRange(New IDisposable() {ff, ff2, fmt})
 
       Try
 
@@ -235,11 +242,12 @@ Partial Class IL_941_20
                bounds.Y = y + myTaxInfoTextBoxArray(i).Location.Y * TopMargin
                bounds.X = x + myTaxInfoTextBoxArray(i).Location.X * LeftMargin
                ' Only index 1 goes through ConvertPrintingAmount. Indexes 2 to 6 are printed with
-               ' two decimals and no thousands separators.
+               ' two decimals and no thousands separators; text that is not a number, such as
+               ' "Overpayment Credit" in index 6, is printed as it is.
                If i = 1 Then
                   Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(myTaxInfoTextBoxArray(i).Text, 1, False), ff, Brushes.Black, bounds, fmt)
                Else
-                  Me.C1PdfDocument1.DrawString(FormatNumber(Double.Parse(myTaxInfoTextBoxArray(i).Text), 2).ToString.Replace(",", ""), ff, Brushes.Black, bounds, fmt)
+                  Me.C1PdfDocument1.DrawString(If(Double.TryParse(myTaxInfoTextBoxArray(i).Text, dblAmount), FormatNumber(dblAmount, 2).ToString.Replace(",", ""), myTaxInfoTextBoxArray(i).Text), ff, Brushes.Black, bounds, fmt)
                End If
             End If
          Next i

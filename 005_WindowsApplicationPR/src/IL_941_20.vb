@@ -206,6 +206,8 @@ Partial Friend Class IL_941_20
                 My.Computer.FileSystem.DeleteFile(SaveFilelocation)
             End If
             C1PdfDocument1.Clear()
+            printResources.ForEach(Sub(r) r.Dispose())
+            printResources.Clear()
         End Try
     End Sub
 #End Region
