@@ -10,6 +10,9 @@ Partial Class IL_941_24
     ''' Indexes 0 to 31 of each are read when printing.
     ''' </summary>
     Dim myTextBoxArray1(), myTextBoxArray2(), myTextBoxArray3() As TextBox
+    ''' <summary>The fonts and formats the pages draw with. The PDF reads them until its Save, so
+    ''' ActPrint_Click disposes them after it.</summary>
+    Private ReadOnly printResources As New List(Of IDisposable)
 
     Friend WithEvents C1PictureBox1 As C1.Win.C1Input.C1PictureBox
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
@@ -44,6 +47,8 @@ Partial Class IL_941_24
         Dim oFondRobotoBold12 As New Font("Arial Narow Bold", 8)
 
         Dim oFondRobotoRegular10 As New Font("Arial Narow Bold", 12)
+        Dim dblAmount As Double
+        printResources.AddRange(New IDisposable() {oFondRobotoOblique9, oFondRobotoBold12, oFondRobotoRegular10})
 
         Dim rectBounds As RectangleF
 
@@ -65,6 +70,7 @@ Partial Class IL_941_24
             '''''''''INTITIALIZE VALUES
 
             Dim strFormat As New StringFormat
+            printResources.Add(strFormat)
 
             ' Text boxes are placed by their Location below. Resetting a scrolled panel to the top
             ' first keeps those positions measured from the top of the form image rather than from
@@ -76,11 +82,11 @@ Partial Class IL_941_24
             Dim myImage As Image = Nothing
 
             ' An offset of 0 uses the built-in 2024 image, 1 uses the built-in 2025 image, and 2
-            ' loads the 2026 JPG from the payroll image folder. Any other year leaves myImage as
-            ' Nothing.
+            ' loads the 2026 JPG from the payroll image folder, read into memory so the file is not
+            ' kept locked. Any other year leaves myImage as Nothing.
             Select Case Utility.g_Year - 2024
                 Case 2
-                    myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "IL_941_26.JPG")
+                    myImage = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Utility.g_strPayrollImagePath & "IL_941_26.JPG")))
                 Case 1
                     myImage = My.Resources.IL_941_25_1
                 Case 0
@@ -214,10 +220,9 @@ Partial Class IL_941_24
             If myTaxInfoTextBoxArray(0).TextLength > 0 Then
                 rectBounds.Y = dblStartYDefault + (myTaxInfoTextBoxArray(0).Location.Y * scallIng2)
                 rectBounds.X = dblStartXDefault + (myTaxInfoTextBoxArray(0).Location.X * scallIng)
-                ' An empty box is skipped. A non-numeric entry makes Double.Parse throw, and the
-                ' Catch below ends the page there, so later fields are not drawn. With US
-                ' settings, 1234 prints as "1,234", while 1234.5 stays "1,234.50".
-                C1PdfDocument1.DrawString(FormatNumber(Double.Parse(myTaxInfoTextBoxArray(0).Text), 2).ToString().Replace(".00", ""), oFondRobotoOblique9, Brushes.Black, rectBounds, strFormat)
+                ' An empty box is skipped, and text that is not a number is printed as it is.
+                ' With US settings, 1234 prints as "1,234", while 1234.5 stays "1,234.50".
+                C1PdfDocument1.DrawString(If(Double.TryParse(myTaxInfoTextBoxArray(0).Text, dblAmount), FormatNumber(dblAmount, 2).ToString().Replace(".00", ""), myTaxInfoTextBoxArray(0).Text), oFondRobotoOblique9, Brushes.Black, rectBounds, strFormat)
             End If
 
             ' Every index 0 to 31 is read, so myTextBoxArray1 must hold 32 filled-in boxes before
@@ -245,6 +250,8 @@ Partial Class IL_941_24
 
         Dim oFondRobotoOblique9 As New Font("Arial Narow Bold", 11)
         Dim oFondRobotoBold12 As New Font("Arial Narow Bold", 8)
+        Dim dblAmount As Double
+        printResources.AddRange(New IDisposable() {oFondRobotoOblique9, oFondRobotoBold12})
 
 
         Dim rectBounds As RectangleF
@@ -266,6 +273,7 @@ Partial Class IL_941_24
 
 
             Dim strFormat As New StringFormat
+            printResources.Add(strFormat)
 
             If C1PictureBox2.Bounds.Location.Y < 0 Then
                 Panel2.AutoScrollPosition = New Point(0, 0)
@@ -278,7 +286,7 @@ Partial Class IL_941_24
             C1PdfDocument1.NewPage()
             Select Case Utility.g_Year - 2024
                 Case 2
-                    myImage = System.Drawing.Image.FromFile(Utility.g_strPayrollImagePath & "IL_941_26_2.JPG")
+                    myImage = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Utility.g_strPayrollImagePath & "IL_941_26_2.JPG")))
                 Case 1
                     myImage = My.Resources.IL_941_25_2
                 Case 0
@@ -291,7 +299,8 @@ Partial Class IL_941_24
             strFormat.Alignment = StringAlignment.Far
 
             ' Index 0 is printed on page 1. Index 1 is formatted like the per-period amounts, and
-            ' 2 to 6 by FormatNumber with a trailing ".00" dropped.
+            ' 2 to 6 by FormatNumber with a trailing ".00" dropped; text that is not a number,
+            ' such as the row of dots in index 6, is printed as it is.
             For i = 1 To 6
                 If myTaxInfoTextBoxArray(i).TextLength > 0 Then
                     rectBounds.Y = dblStartYDefault + (myTaxInfoTextBoxArray(i).Location.Y * scallIng2)
@@ -300,7 +309,7 @@ Partial Class IL_941_24
                     If i = 1 Then
                         C1PdfDocument1.DrawString(ConvertPrintingAmount(myTaxInfoTextBoxArray(i).Text, 1, False), oFondRobotoOblique9, Brushes.Black, rectBounds, strFormat)
                     Else
-                        C1PdfDocument1.DrawString(FormatNumber(Double.Parse(myTaxInfoTextBoxArray(i).Text), 2).ToString().Replace(".00", ""), oFondRobotoOblique9, Brushes.Black, rectBounds, strFormat)
+                        C1PdfDocument1.DrawString(If(Double.TryParse(myTaxInfoTextBoxArray(i).Text, dblAmount), FormatNumber(dblAmount, 2).ToString().Replace(".00", ""), myTaxInfoTextBoxArray(i).Text), oFondRobotoOblique9, Brushes.Black, rectBounds, strFormat)
                     End If
                 End If
             Next

@@ -311,6 +311,8 @@ Partial Class IL_941_24
                 My.Computer.FileSystem.DeleteFile(mySaveDoc)
             End If
             Me.C1PdfDocument1.Clear()
+            printResources.ForEach(Sub(r) r.Dispose())
+            printResources.Clear()
         End Try
 
     End Sub
