@@ -122,12 +122,12 @@ Partial Class IL_Schedule_P
                 ' 214.47.
                 oRect.Y = nOffsetY + TextBox4.Location.Y * nFactor2 + l_HCount * n_Counter
                 oRect.X = nOffsetX + TextBox4.Location.X * nFactor1
-                ' An empty cell makes ToString throw; the Catch then reports it and no PDF is
-                ' opened.
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(indexRow, 1).ToString, l_font, Brushes.Black, oRect, sf)
 
+                ' IL_Schedule_P_Information leaves this cell empty when the employee has no value
+                ' for it; it prints blank.
                 oRect.X = nOffsetX + TextBox5.Location.X * nFactor1
-                C1PdfDocument1.DrawString(C1FlexGrid1.Item(indexRow, 2).ToString.Replace(":00", ""), l_font, Brushes.Black, oRect, sf)
+                C1PdfDocument1.DrawString(Convert.ToString(C1FlexGrid1.Item(indexRow, 2)).Replace(":00", ""), l_font, Brushes.Black, oRect, sf)
 
                 ' The narrow 90-wide box with Far alignment right-aligns the amounts in their
                 ' column.
