@@ -187,6 +187,8 @@ Friend Class IL_Schedule_P_21
             If System.IO.File.Exists(outFilePDF) = True Then
                 My.Computer.FileSystem.DeleteFile(outFilePDF)
             End If
+            myFont.Dispose()
+            sfFormat.Dispose()
         End Try
     End Sub
 End Class
