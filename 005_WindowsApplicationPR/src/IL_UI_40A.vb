@@ -45,7 +45,7 @@ Class IL_UI_40A
     End Sub
 
     Private Sub PrintReport() '自創
-        Dim sngTotal As Single
+        Dim sngTotal As Decimal
         Dim font As New Font("新細明體", 11)
         C1PictureBox1.Focus()
         ' Clears pages left from an earlier print so they are not output again.
