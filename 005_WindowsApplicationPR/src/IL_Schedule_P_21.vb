@@ -154,7 +154,7 @@ Friend Class IL_Schedule_P_21
                 Me.C1PdfDocument1.DrawString(Me.C1FlexGrid1(iCounter, 1).ToString, myFont, System.Drawing.Brushes.Black, rectLayout, sfFormat)
 
                 rectLayout.X = LeftMargin + (Me.TextBox5.Location.X * WidthEachBox)
-                Me.C1PdfDocument1.DrawString(Me.C1FlexGrid1(iCounter, 2).ToString.Replace("(PL-497)", ""), myFont, System.Drawing.Brushes.Black, rectLayout, sfFormat)
+                Me.C1PdfDocument1.DrawString(Convert.ToString(Me.C1FlexGrid1(iCounter, 2)).Replace("(PL-497)", ""), myFont, System.Drawing.Brushes.Black, rectLayout, sfFormat)
 
 
                 ' The amount columns use a narrower 90-unit box and right alignment, so the
