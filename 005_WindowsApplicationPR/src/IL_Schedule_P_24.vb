@@ -186,7 +186,7 @@ Partial Class IL_Schedule_P_24
                                           strFormat)
 
                 rect.X = LeftMargin + TextBox5.Location.X * X_ratio
-                C1PdfDocument1.DrawString(C1FlexGrid1(i, 2).ToString.Replace(",", ""), ForeFont, Brushes.Black, rect,
+                C1PdfDocument1.DrawString(Convert.ToString(C1FlexGrid1(i, 2)).Replace(",", ""), ForeFont, Brushes.Black, rect,
                                           strFormat)
 
                 '==========================================================================
