@@ -166,7 +166,7 @@ Class IL_UI_40A
                 ' × 17 = 689.08.
                 g.Y = y + (TextBox8.Location.Y * vBuff) + intHeight * intRow 'y：起始垂直座標 & 設定y線的位址 ,(TextBox名子.Location.Y * vBuff)
                 g.X = x + (TextBox8.Location.X * hBuff) '設定x線的位址 (TextBox名子.Location.X * hBuff)
-                C1PdfDocument1.DrawString(C1FlexGrid1(i, 1).ToString.Replace("\", ""), font, Brushes.Black, g, sf) '設定字型
+                C1PdfDocument1.DrawString(Convert.ToString(C1FlexGrid1(i, 1)).Replace("\", ""), font, Brushes.Black, g, sf) '設定字型
 
                 g.X = x + (TextBox9.Location.X * hBuff) '設定x線的位址 (TextBox名子.Location.X * hBuff)
                 C1PdfDocument1.DrawString(C1FlexGrid1(i, 2).ToString, font, Brushes.Black, g, sf) '設定字型
