@@ -15,7 +15,7 @@ Friend Class AZ_A1_APR_18
         Dim EndDate As DateTime
         Dim Val_Year As String
         Dim CompanyData As Hashtable
-        Dim _sin, _sout As Single
+        Dim _sin, _sout As Decimal
         Dim NumberOfEmployees As Integer
 
         str_State = g_strState
@@ -43,7 +43,7 @@ Friend Class AZ_A1_APR_18
         TextBox33.Text = TextBox3.Text
         TextBox34.Text = TextBox1.Text
 
-        Dim state_return As Single
+        Dim state_return As Decimal
         state_return = 0
         state_return = GetStateDeductionAmountExept1099ForAllEmployees(StartDate, EndDate, str_State, PR_DeductionDefault._StateWT)
         TextBox7.Text = FormatNumber(state_return, 2)
