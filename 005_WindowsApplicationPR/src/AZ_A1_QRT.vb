@@ -75,7 +75,7 @@ Partial Class AZ_A1_QRT
         Dim strMyYear As String = g_Year
         Dim strMyQuarter As String = g_Quarter
 
-        Dim fgTaxesPaid As Single = 0.0
+        Dim fgTaxesPaid As Decimal = 0.0
 
         ' The quarter's first month is 3 * quarter - 2, so quarter 3 of 2024 starts on 1 July
         ' 2024. A quarter outside 1 to 4, or a non-numeric one (Val gives 0), produces a month
@@ -109,8 +109,8 @@ Partial Class AZ_A1_QRT
         Dim dtmConvertedFromDate As DateTime
         Dim dtmConverdedToDate As DateTime
         Dim j As Integer
-        Dim fgTaxesPaid As Single
-        Dim fgQuarterAmount As Single
+        Dim fgTaxesPaid As Decimal
+        Dim fgQuarterAmount As Decimal
 
         strMyQuarter = g_Quarter
         ' The quarter and year boxes are refilled on every mode change from the globals, not kept
