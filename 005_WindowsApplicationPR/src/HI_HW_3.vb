@@ -25,8 +25,8 @@ Friend Class HI_HW_3
         TextBox3.Text = GetStateID(strState, PR_StateIDType._SWTID)
 
         Dim I_TotalPeople As Integer = 0
-        Dim dTotalWages_TIPS As Single = 0
-        Dim dTotalWages_NonTIPS As Single = 0
+        Dim dTotalWages_TIPS As Decimal = 0
+        Dim dTotalWages_NonTIPS As Decimal = 0
         RetrieveStateW2Information(I_TotalPeople, dTotalWages_TIPS, dTotalWages_NonTIPS, g_Year, Utility.g_strState)
         TextBox5.Text = I_TotalPeople.ToString
         TextBox6.Text = FormatNumber(dTotalWages_TIPS, 2)
