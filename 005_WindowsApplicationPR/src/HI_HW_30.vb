@@ -22,8 +22,8 @@ Partial Class HI_HW_30
         TextBox3.Text = GetStateID(strState, PR_StateIDType._SWTID)
 
         Dim OverallNumberOfEmployees As Integer = 0
-        Dim OverallTotalWages As Single = 0
-        Dim OverallTotalState_Withholding As Single = 0
+        Dim OverallTotalWages As Decimal = 0
+        Dim OverallTotalState_Withholding As Decimal = 0
         Call RetrieveStateW2Information(OverallNumberOfEmployees, OverallTotalWages, OverallTotalState_Withholding, g_Year, g_strState)
 
         TextBox5.Text = OverallNumberOfEmployees.ToString
