@@ -13,10 +13,10 @@ Friend Class HI_HW_3_18
         Dim cmy As New Hashtable
         Dim TaxYear As String
         Dim WorkStateID As String
-        Dim StateTax As Single
-        Dim OverTotal As Single
+        Dim StateTax As Decimal
+        Dim OverTotal As Decimal
         Dim OverNumbers As Integer
-        Dim TaxTotal As Single
+        Dim TaxTotal As Decimal
         TaxYear = year
         TextBox1.Text = TaxYear
         RetrieveCompanyInfomation(cmy)
