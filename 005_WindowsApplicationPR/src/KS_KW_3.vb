@@ -31,6 +31,11 @@ Class KS_KW_3
     Private SemiMonthPayments As New Collection
     Private MonthPayments As New Collection
     Private QuarterlyPayments As New Collection
+    ''' <summary>
+    ''' The year's state tax withheld as RetrieveInfomation read it; each period's balance is taken
+    ''' from it.
+    ''' </summary>
+    Private curTaxWithhedl As Decimal
 
     ''' <summary>
     ''' Fills the three lists in a fixed order. Semimonthly boxes go column by column, top to bottom
@@ -115,20 +120,30 @@ Class KS_KW_3
         TextBox1.Text = GetStateID(g_strState, PR_StateIDType._SWTID)
 
         Dim intEmployeeQty As Integer = 0
-        ' The totals pass through Single, which keeps about seven significant digits.
-        ' 12,345,678.91 is shown as 12,345,679.00, and cents can round wrongly from about
-        ' 131,072.00 up.
+        ' The Single copies keep only about seven significant digits, so the figures shown
+        ' below are taken from the Decimal totals.
         Dim fltTotalWages As Single = 0
         Dim fltTaxWithhedl As Single = 0
         Dim curTotalWages As Decimal = CType(fltTotalWages, Decimal)
-        Dim curTaxWithhedl As Decimal = CType(fltTaxWithhedl, Decimal)
         Call RetrieveStateW2Information(intEmployeeQty, curTotalWages, curTaxWithhedl, g_Year, g_strState)
         fltTaxWithhedl = CSng(curTaxWithhedl)
         fltTotalWages = CSng(curTotalWages)
 
-        TextBox6.Text = FormatNumber(fltTaxWithhedl, 2)
+        TextBox6.Text = FormatNumber(curTaxWithhedl, 2)
         TextBox15.Text = intEmployeeQty.ToString
 
+        TextBox8.Text = "0.00"
+        TextBox11.Text = "0.00"
+        TextBox12.Text = "0.00"
+        Call FillPeriodFigures()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the figures that follow the chosen period: the total paid (TextBox7, TextBox9) and the
+    ''' balance (TextBox10, TextBox13). A period change refreshes only these, so the other figures
+    ''' keep what the user typed.
+    ''' </summary>
+    Private Sub FillPeriodFigures()
         ' Index 0 takes the last semimonthly box, 1 the last monthly box and any other index the
         ' last quarterly box. An empty box counts as "0".
         Select Case ComboBox1.SelectedIndex
@@ -140,18 +155,12 @@ Class KS_KW_3
                 TextBox7.Text = IIf(Me.TextBox57.Text.Length > 0, Me.TextBox57.Text, "0")
         End Select
 
-
-        TextBox8.Text = "0.00"
-
         ' Copied as typed, not reformatted.
         TextBox9.Text = TextBox7.Text
         ' Decimal.Parse accepts grouped text such as "1,234.50" but throws FormatException on
-        ' other text, and nothing here catches it during load. Example: 5,000.00 withheld less
+        ' other text, and nothing here catches it. Example: 5,000.00 withheld less
         ' 4,200.00 paid gives "800.00"; an overpayment gives a negative figure such as "-200.00".
-        TextBox10.Text = FormatNumber(fltTaxWithhedl - CType(Decimal.Parse(TextBox7.Text), Single), 2)
-
-        TextBox11.Text = "0.00"
-        TextBox12.Text = "0.00"
+        TextBox10.Text = FormatNumber(curTaxWithhedl - Decimal.Parse(TextBox7.Text), 2)
         TextBox13.Text = TextBox10.Text
     End Sub
     Private Sub ActPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrint.Click
@@ -283,27 +292,27 @@ Class KS_KW_3
                     Me.C1PdfDocument1.DrawString(Me.TextBox16.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox22.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox22.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox22.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox22.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox28.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox28.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox28.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox28.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox34.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox34.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox34.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox34.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox17.Location.X * xPixel))
                     tRect.Y = ((intTop + (Me.TextBox17.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox17.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox23.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox23.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox23.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox23.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox29.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox29.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox29.Location.Y)) * yPixel)
 
                     Me.C1PdfDocument1.DrawString(Me.TextBox29.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox35.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox35.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox35.Location.Y)) * yPixel)
 
                     Me.C1PdfDocument1.DrawString(Me.TextBox35.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
@@ -311,56 +320,56 @@ Class KS_KW_3
                     tRect.Y = ((intTop + (Me.TextBox18.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox18.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox24.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox24.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox24.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox24.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox30.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox30.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox30.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox30.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox36.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox36.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox36.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox36.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox19.Location.X * xPixel))
                     tRect.Y = ((intTop + (Me.TextBox19.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox19.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox25.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox25.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox25.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox25.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox31.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox31.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox31.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox31.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox37.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox37.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox37.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox37.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox20.Location.X * xPixel))
                     tRect.Y = ((intTop + (Me.TextBox20.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox20.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox26.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox26.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox26.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox26.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox32.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox32.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox32.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox32.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox38.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox38.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox38.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox38.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox21.Location.X * xPixel))
                     tRect.Y = ((intTop + (Me.TextBox21.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox21.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox27.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox27.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox27.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox27.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox33.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox33.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox33.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox33.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox39.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox39.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox39.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox39.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                     tRect.X = (intLeft + (Me.TextBox58.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox58.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox58.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox58.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                 Case 1
                     tRect.X = (intLeft + (Me.TextBox40.Location.X * xPixel))
@@ -396,7 +405,7 @@ Class KS_KW_3
                     Me.C1PdfDocument1.DrawString(Me.TextBox51.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox52.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox52.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox52.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox52.Text, NormalFont1, Brushes.Black, tRect, sFormat)
                 Case Else
                     tRect.X = (intLeft + (Me.TextBox53.Location.X * xPixel))
@@ -411,7 +420,7 @@ Class KS_KW_3
                     Me.C1PdfDocument1.DrawString(Me.TextBox56.Text, NormalFont1, Brushes.Black, tRect, sFormat)
 
                     tRect.X = (intLeft + (Me.TextBox57.Location.X * xPixel))
-                    tRect.Y = (intTop + (Me.TextBox57.Location.Y * yPixel))
+                    tRect.Y = ((intTop + (Me.TextBox57.Location.Y)) * yPixel)
                     Me.C1PdfDocument1.DrawString(Me.TextBox57.Text, NormalFont1, Brushes.Black, tRect, sFormat)
             End Select
             Me.C1PdfDocument1.Save(strPdfFile)
@@ -426,14 +435,16 @@ Class KS_KW_3
             If System.IO.File.Exists(strPdfFile) Then
                 My.Computer.FileSystem.DeleteFile(strPdfFile)
             End If
+            sFormat.Dispose()
+            NormalFont.Dispose()
+            NormalFont1.Dispose()
         End Try
     End Sub
 
 
     ''' <summary>
-    ''' This also runs during load, when SelectedIndex goes to 0. Changing the period afterwards
-    ''' only refreshes the payment boxes; TextBox7 to TextBox13 keep the figures set when the form
-    ''' loaded.
+    ''' This also runs during load, when SelectedIndex goes to 0. Changing the period refreshes
+    ''' the payment boxes and then the figures that follow them.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
@@ -441,6 +452,7 @@ Class KS_KW_3
         ' other periods.
         Call PaymentsCollectionClear()
         Call WithholdingPaymentsByFilingPeriods(g_Year, g_strState, Me.ComboBox1.SelectedIndex, Me.SemiMonthPayments, Me.MonthPayments, Me.QuarterlyPayments)
+        Call FillPeriodFigures()
     End Sub
     Private Sub PaymentsCollectionClear()
 
