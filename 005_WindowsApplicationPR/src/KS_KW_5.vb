@@ -41,9 +41,11 @@ Partial Friend Class KS_KW_5
                 Else
                     SendKeys.Send("{TAB}")
                 End If
-                ' The tax is recalculated each time a valid end date is entered, including after
-                ' it is replaced.
-                GetStateTaxWithheld()
+                ' The tax is recalculated each time a valid end date is entered with a valid start
+                ' date, including after it is replaced.
+                If IsDate(c1DateEdit1.Text) Then
+                    GetStateTaxWithheld()
+                End If
             Else
                 C1DateEdit2.Clear()
             End If
