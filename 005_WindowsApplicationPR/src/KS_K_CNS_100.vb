@@ -464,7 +464,7 @@ Friend Class KS_K_CNS_100
 
                     rc.X = xPos + (TextBox30.Location.X * VRatio)
                     If IsNothing(C1FlexGrid2(j, 6)) = False Then
-                        C1PdfDocument1.DrawString("$0.00", font, Brushes.Black, rc, format)
+                        C1PdfDocument1.DrawString(C1FlexGrid2(j, 6).ToString.Replace("$", ""), font, Brushes.Black, rc, format)
                     End If
 
                     dblMonth1NoEmp += C1FlexGrid2(j, 5)
