@@ -16,9 +16,9 @@ Friend Class KY_42A806_18
     End Sub
 
     Private Sub RetrieveInfomation()
-        Dim dblTax As Single
+        Dim dblTax As Decimal
         Dim intTotalEmployee As Integer
-        Dim dblTotalWages As Single
+        Dim dblTotalWages As Decimal
 
         Dim strState As String
         Dim strYear As String
