@@ -164,7 +164,7 @@ Friend Class MD_MW508
                 myImage1 = My.Resources.MW508_23
             Case 2022
                 myImage1 = My.Resources.MW508_22
-            Case 2021
+            Case Else
                 myImage1 = My.Resources.MW508_21
         End Select
 
