@@ -67,10 +67,10 @@ Partial Class MI_UIA_1028
 
         '5.1 SUI rate from the company setup menu.
         Dim decSUIRate As Decimal = GetStateSetupInfo(Utility.g_Year, strState, PR_StateSetup.SUI) 'L3Rate
-        ' FormatNumber followed by CDec rounds these rates to 2 places before they are stored or
+        ' FormatNumber followed by CDec rounds these rates to 3 places before they are stored or
         ' displayed.
-        Dim decDIRate As Decimal = CDec(FormatNumber(GetStateTaxesInfo(Utility.g_strState, Utility.g_Year, State_Tax_Type.State_DI_Rate), 2))
-        Dim decDEDUCT As Decimal = CDec(FormatNumber(GetStateTaxesInfo(Utility.g_strState, Utility.g_Year, State_Tax_Type.State_DEDUCT), 2))
+        Dim decDIRate As Decimal = CDec(FormatNumber(GetStateTaxesInfo(Utility.g_strState, Utility.g_Year, State_Tax_Type.State_DI_Rate), 3))
+        Dim decDEDUCT As Decimal = CDec(FormatNumber(GetStateTaxesInfo(Utility.g_strState, Utility.g_Year, State_Tax_Type.State_DEDUCT), 3))
 
         ' GetStateEmployeeNumber from the state wage page
         Dim dtEmployeeStateDate As DateTime = dtTmpDate
@@ -356,9 +356,10 @@ Partial Class MI_UIA_1028
             End If
 
 
-            ' When grid 2 has rows, the rectangle and alignment still hold the last row's 85-wide
-            ' right-aligned settings. With no rows, they are the 1000-wide left-aligned ones set
-            ' above.
+            ' The rectangle and alignment go back to the 1000-wide left-aligned settings, whether
+            ' or not grid 2 had rows.
+            O_Rectg = New RectangleF(x, y, 1000, 25)
+            sFormat.Alignment = StringAlignment.Near
             O_Rectg.Y = y + (TextBox27.Location.Y * nRatio1)
             O_Rectg.X = x + (TextBox27.Location.X * nRatio)
             C1PdfDocument1.DrawString(TextBox27.Text, titleFont, Brushes.Black, O_Rectg, sFormat)
@@ -387,11 +388,11 @@ Partial Class MI_UIA_1028
             O_Rectg.Y = y + (TextBox18.Location.Y * nRatio1)
             C1PdfDocument1.DrawString(TextBox18.Text.Replace(".00", ""), titleFont, Brushes.Black, O_Rectg, sFormat)
             O_Rectg.Y = y + (TextBox19.Location.Y * nRatio1)
-            C1PdfDocument1.DrawString(TextBox19.Text.Replace(".00", ""), titleFont, Brushes.Black, O_Rectg, sFormat)
+            C1PdfDocument1.DrawString(TextBox19.Text.Replace(".000", ""), titleFont, Brushes.Black, O_Rectg, sFormat)
             O_Rectg.Y = y + (TextBox20.Location.Y * nRatio1)
             C1PdfDocument1.DrawString(TextBox20.Text.Replace(".00", ""), titleFont, Brushes.Black, O_Rectg, sFormat)
             O_Rectg.Y = y + (TextBox21.Location.Y * nRatio1)
-            C1PdfDocument1.DrawString(TextBox21.Text.Replace(".00", ""), titleFont, Brushes.Black, O_Rectg, sFormat)
+            C1PdfDocument1.DrawString(TextBox21.Text.Replace(".000", ""), titleFont, Brushes.Black, O_Rectg, sFormat)
             O_Rectg.Y = y + (TextBox22.Location.Y * nRatio1)
             C1PdfDocument1.DrawString(TextBox22.Text.Replace(".00", ""), titleFont, Brushes.Black, O_Rectg, sFormat)
             O_Rectg.Y = y + (TextBox23.Location.Y * nRatio1)
@@ -414,6 +415,8 @@ Partial Class MI_UIA_1028
             If File.Exists(strFileName) = True Then
                 My.Computer.FileSystem.DeleteFile(strFileName)
             End If
+            titleFont.Dispose()
+            font.Dispose()
 
         End Try
     End Sub
