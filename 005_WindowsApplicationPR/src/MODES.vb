@@ -165,10 +165,10 @@ Friend Class MODES
             MyImage = My.Resources.MODES_4
             i = 0
             ' Total page count is one IT-941 page plus one page per 21 rows of C1FlexGrid2. 42
-            ' rows give 42/21+1 = 3, and 43 rows give Int(43/21)+2 = 4. It stays 0 when
-            ' C1FlexGrid2 has one row or none. The 21 must match the page-break test in the row
+            ' rows give 42/21+1 = 3, and 43 rows give Int(43/21)+2 = 4. It is 1 when
+            ' C1FlexGrid2 has no rows. The 21 must match the page-break test in the row
             ' loop.
-            If C1FlexGrid2.Rows.Count > 1 Then i = IIf(C1FlexGrid2.Rows.Count Mod 21 = 0, C1FlexGrid2.Rows.Count / 21 + 1, Int(C1FlexGrid2.Rows.Count / 21) + 2)
+            i = IIf(C1FlexGrid2.Rows.Count Mod 21 = 0, C1FlexGrid2.Rows.Count / 21 + 1, Int(C1FlexGrid2.Rows.Count / 21) + 2)
             C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)
             PgeStr.LineAlignment = StringAlignment.Center
             PgeStr.Alignment = StringAlignment.Near
