@@ -405,9 +405,10 @@ Friend Class MT_UI_5
                 pdfRect.Y = locY + (TextBox31.Location.Y * locY_ratio)
                 C1PdfDocument1.DrawString(TextBox31.Text, f, Brushes.Black, pdfRect, sf)
 
-                ' TotalEmpTax and TotalEmpLowTax still hold the C1FlexGrid1 sums here. They are
-                ' zeroed only after each page break, so the first continuation page's footer
-                ' totals include the first-page rows.
+                ' TotalEmpTax and TotalEmpLowTax are zeroed here and after each page break, so
+                ' each continuation page's footer totals cover only that page's rows.
+                TotalEmpTax = 0.0
+                TotalEmpLowTax = 0.0
                 k = 0
                 ' Rows on the second form are 22 apart, starting at TextBox32's Y (320 × 0.712 =
                 ' 227.8), so the 21st row sits at 227.8 + 440 = 667.8.
