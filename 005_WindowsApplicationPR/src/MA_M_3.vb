@@ -30,8 +30,8 @@ Friend Class MA_M_3
         TextBox6.Text = strYear
 
         Dim sinWorker As Integer = 0
-        Dim dblWages As Single = 0
-        Dim dblWithholdAmount As Single = 0
+        Dim dblWages As Decimal = 0
+        Dim dblWithholdAmount As Decimal = 0
         RetrieveStateW2Information(sinWorker, dblWages, dblWithholdAmount, Utility.g_Year, Utility.g_strState)
         ' The form repeats the worker count, the withholding total and the quarter total in two
         ' boxes each, so each value is written twice.
