@@ -43,8 +43,8 @@ Friend Class MA_M_3M
         TextBox6.Text = g_Year ' State Year
 
         Dim lngMonthlyReportds As Integer
-        Dim sngMonthlyTotalEarnings As Single
-        Dim sngMonthlyWithholdCompensation As Single
+        Dim sngMonthlyTotalEarnings As Decimal
+        Dim sngMonthlyWithholdCompensation As Decimal
         lngMonthlyReportds = 0
         sngMonthlyWithholdCompensation = 0
         sngMonthlyTotalEarnings = 0
