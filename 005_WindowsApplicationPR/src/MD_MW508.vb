@@ -42,7 +42,7 @@ Friend Class MD_MW508
         Dim strState As String
         Dim strYear As String
         Dim intError As Integer
-        Dim dblTaxWithheldAmount, dblTotalWages As Single
+        Dim dblTaxWithheldAmount, dblTotalWages As Decimal
         Dim htCompany As Hashtable
 
         strState = g_strState
