@@ -13,8 +13,8 @@ Friend Class NJ_W_3M
 
     Private Sub RetrieveInfomation()
         Dim k_EMP As Integer = 0
-        Dim w_Wages As Single = 0
-        Dim w_tax As Single = 0
+        Dim w_Wages As Decimal = 0
+        Dim w_tax As Decimal = 0
         Dim CompanyInfoHT As New Hashtable
         Call RetrieveCompanyInfomation(CompanyInfoHT)
 
