@@ -77,8 +77,8 @@ Friend Class AR_AR3MAR
 
         'Employee
         IDX = 0
-        Dim sngTotalRegistrationFee As Single = 0
-        Dim sngTotalUnemploymentFee As Single = 0
+        Dim sngTotalRegistrationFee As Decimal = 0
+        Dim sngTotalUnemploymentFee As Decimal = 0
         ' IDX comes back as the wage statement count shown in TextBox37, and the registration fee
         ' total goes to TextBox20.
         Call RetrieveStateW2Information(IDX, sngTotalRegistrationFee, sngTotalUnemploymentFee, g_Year, g_strState)
