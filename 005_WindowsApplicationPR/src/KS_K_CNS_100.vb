@@ -333,9 +333,10 @@ Friend Class KS_K_CNS_100
                 '=========================================================================================================
                 C1PdfDocument1.NewPage()
                 ' Controls on a scrolled Panel2 report Locations shifted up by the scroll amount.
-                ' Adding it back through yPos keeps this and every later page aligned.
+                ' Adding it back through yPos, scaled like the Locations, keeps this and every later
+                ' page aligned.
                 If C1PictureBox2.Location.Y < 0 Then
-                    yPos = -1 * C1PictureBox2.Location.Y
+                    yPos = -1 * C1PictureBox2.Location.Y * HRatio
                 End If
 
                 If blnPrintOverlay = False Then
