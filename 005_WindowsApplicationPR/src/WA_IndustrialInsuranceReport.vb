@@ -78,7 +78,7 @@ Partial Class WA_IndustrialInsuranceReport
                     C1DateEdit2.Value = c1DateEdit1.Value
                     SendKeys.Send("{Tab}")
                     RetrieveInfomation()
-                Else
+                ElseIf IsDate(c1DateEdit1.Text) Then
                     ' The range must stay inside one calendar year; otherwise To is reset to From
                     ' and nothing is reloaded.
                     If DatePart(DateInterval.Year, CDate(c1DateEdit1.Text)) = DatePart(DateInterval.Year, CDate(C1DateEdit2.Text)) Then
