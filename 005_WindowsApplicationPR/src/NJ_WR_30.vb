@@ -78,7 +78,7 @@ Friend Class NJ_WR_30
                     C1DateEdit2.Value = c1DateEdit1.Value
                     SendKeys.Send("{TAB}")
                     RetrieveWR_30_Infomation(C1FlexGrid1, c1DateEdit1.Value, C1DateEdit2.Value) 'Format그리드;
-                ElseIf DatePart(DateInterval.Year, CDate(c1DateEdit1.Text)) = DatePart(DateInterval.Year, CDate(C1DateEdit2.Text)) Then
+                ElseIf IsDate(c1DateEdit1.Text) AndAlso DatePart(DateInterval.Year, CDate(c1DateEdit1.Text)) = DatePart(DateInterval.Year, CDate(C1DateEdit2.Text)) Then
                     SendKeys.Send("{TAB}")
                     RetrieveWR_30_Infomation(C1FlexGrid1, c1DateEdit1.Value, C1DateEdit2.Value) 'Format그리드;
                 Else
