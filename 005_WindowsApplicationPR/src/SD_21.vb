@@ -479,6 +479,7 @@ Class SD_21
                                         r, sf)
                 numRows = 0
                 i = 0
+                Total_WE = 0
                 ' Continuation pages space rows 24 units apart, not 32 as on page 1.
                 Dim arg_top_Value_2 As Integer = 24
 
