@@ -75,9 +75,9 @@ Friend Class NE_UI11T
 
         'Wages
         SUIRate = GetStateSetupInfo(g_Year, strState, 2)
-        ' The rate is used as a percent (divided by 100 below) and is rounded to two places, so
-        ' its three-decimal display always ends in 0.
-        SUI_Temp = FormatNumber(GetStateTaxesInfo(g_strState, g_Year, 1), 2)
+        ' The rate is used as a percent (divided by 100 below) and is rounded to the three places
+        ' it is shown with.
+        SUI_Temp = FormatNumber(GetStateTaxesInfo(g_strState, g_Year, 1), 3)
 
         TextBox12.Text = FormatNumber(GetStateTotalSubjectWagesSUIPaid(ReportDate, EndOfQuarter1, strState), 2)
         TextBox14.Text = FormatNumber(GetStateTaxableWagesForSUI(ReportDate, EndOfQuarter1, strState, SUIRate, Nothing), 2)
