@@ -134,7 +134,7 @@ Partial Friend Class IL_941_20
     Private Sub Calculate()
         ' The "$" is stripped because Val stops at the first non-numeric character and would
         ' return 0 for "$5".
-        myTaxInfoTextBoxArray(5).Text = FormatNumber(Val(myTaxInfoTextBoxArray(3).Text.ToString.Replace("$", "")) + Val(myTaxInfoTextBoxArray(4).Text.ToString.Replace("$", "")), 2)
+        myTaxInfoTextBoxArray(5).Text = FormatNumber(Val(myTaxInfoTextBoxArray(3).Text.ToString.Replace("$", "").Replace(",", "")) + Val(myTaxInfoTextBoxArray(4).Text.ToString.Replace("$", "").Replace(",", "")), 2)
         ' Equal amounts fall to the else branch, so a balance of exactly zero shows "Overpayment
         ' Credit".
         If Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "").Replace(",", "")) > Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "").Replace(",", "")) Then
