@@ -231,11 +231,11 @@ Partial Class IL_941_24
     Private Sub Calculate()
         ' Box 5 is box 3 plus box 4. "$" is removed first because Val reads only a leading number
         ' and returns 0 for "$100".
-        myTaxInfoTextBoxArray(5).Text = FormatNumber(Val(myTaxInfoTextBoxArray(3).Text.ToString.Replace("$", "")) + Val(myTaxInfoTextBoxArray(4).Text.ToString.Replace("$", "")), 2)
+        myTaxInfoTextBoxArray(5).Text = FormatNumber(Val(myTaxInfoTextBoxArray(3).Text.ToString.Replace("$", "").Replace(",", "")) + Val(myTaxInfoTextBoxArray(4).Text.ToString.Replace("$", "").Replace(",", "")), 2)
         ' When box 2 does not exceed box 5, box 6 is filled with a row of 65 dots
         ' instead of an amount.
-        If Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "")) > Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "")) Then
-            myTaxInfoTextBoxArray(6).Text = FormatNumber(Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "")) - Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "")), 2)
+        If Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "").Replace(",", "")) > Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "").Replace(",", "")) Then
+            myTaxInfoTextBoxArray(6).Text = FormatNumber(Val(myTaxInfoTextBoxArray(2).Text.ToString.Replace("$", "").Replace(",", "")) - Val(myTaxInfoTextBoxArray(5).Text.ToString.Replace("$", "").Replace(",", "")), 2)
         Else
             myTaxInfoTextBoxArray(6).Text = StrDup(65, ".")  'Insufficicent deposit
         End If
