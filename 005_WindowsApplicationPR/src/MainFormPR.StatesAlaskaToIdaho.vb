@@ -64,6 +64,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
@@ -80,6 +81,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton54_Click(sender As Object, e As EventArgs) Handles RibbonButton54.Click
@@ -89,6 +91,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton55_Click(sender As Object, e As EventArgs) Handles RibbonButton55.Click
@@ -98,6 +101,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton67_Click(sender As Object, e As EventArgs) Handles RibbonButton67.Click
@@ -110,10 +114,12 @@ Partial Public NotInheritable Class MainFormPR
             Dim nObj As New AZ_UC018()
             If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            nObj.Dispose()
         Else
             Dim nObj As New AZ_UC018_23()
             If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            nObj.Dispose()
         End If
     End Sub
 
@@ -125,6 +131,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim nObj As New AZ_A1_QRT
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
@@ -139,6 +146,7 @@ Partial Public NotInheritable Class MainFormPR
             Dim nObj As New AZ_A1_R_18
             If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            nObj.Dispose()
         End If
     End Sub
 
@@ -154,6 +162,7 @@ Partial Public NotInheritable Class MainFormPR
                     Dim nObj As New AZ_A1_APR_18
                     If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     End If
+                    nObj.Dispose()
             End Select
         End If
     End Sub
@@ -179,6 +188,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
@@ -189,6 +199,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
@@ -202,6 +213,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton74_Click(sender As Object, e As EventArgs) Handles RibbonButton74.Click
@@ -211,6 +223,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
@@ -221,6 +234,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton173_Click(sender As Object, e As EventArgs) Handles RibbonButton173.Click
@@ -230,6 +244,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton172_Click(sender As Object, e As EventArgs) Handles RibbonButton172.Click
@@ -239,6 +254,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton89_Click(sender As Object, e As EventArgs) Handles RibbonButton89.Click
@@ -253,6 +269,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Year = RibbonNumericBox1.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton210_Click(sender As Object, e As EventArgs) Handles RibbonButton210.Click
@@ -263,6 +280,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton240_Click(sender As Object, e As EventArgs) Handles RibbonButton240.Click
@@ -273,6 +291,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton182_Click(sender As Object, e As EventArgs) Handles RibbonButton182.Click
@@ -283,6 +302,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton180_Click(sender As Object, e As EventArgs) Handles RibbonButton180.Click
@@ -293,6 +313,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton82_Click(sender As Object, e As EventArgs) Handles RibbonButton82.Click
@@ -310,6 +331,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton80_Click(sender As Object, e As EventArgs) Handles RibbonButton80.Click
@@ -322,6 +344,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim nObj As New CT_CT_941_20
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
@@ -333,6 +356,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton83_Click(sender As Object, e As EventArgs) Handles RibbonButton83.Click
@@ -343,6 +367,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton92_Click(sender As Object, e As EventArgs) Handles RibbonButton92.Click
@@ -352,6 +377,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
 
     End Sub
 
@@ -369,6 +395,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton97_Click(sender As Object, e As EventArgs) Handles RibbonButton97.Click
@@ -379,6 +406,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton98_Click(sender As Object, e As EventArgs) Handles RibbonButton98.Click
@@ -388,6 +416,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton99_Click(sender As Object, e As EventArgs) Handles RibbonButton99.Click
@@ -397,6 +426,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton100_Click(sender As Object, e As EventArgs) Handles RibbonButton100.Click
@@ -407,6 +437,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     ''' <summary>
@@ -420,6 +451,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton246_Click(sender As Object, e As EventArgs) Handles RibbonButton246.Click
@@ -430,6 +462,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton248_Click(sender As Object, e As EventArgs) Handles RibbonButton248.Click
@@ -440,6 +473,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
     Private Sub RibbonButton101_Click(sender As Object, e As EventArgs) Handles RibbonButton101.Click
@@ -449,6 +483,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If nObj.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        nObj.Dispose()
     End Sub
 
 End Class
