@@ -22,6 +22,7 @@ Partial Public NotInheritable Class MainFormPR
         ' The dialog is modal, and its result is not acted on.
         If frmTmp.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        frmTmp.Dispose()
     End Sub
 
     Private Sub RibbonButton4_Click(sender As Object, e As EventArgs) Handles RibbonButton4.Click
@@ -31,6 +32,7 @@ Partial Public NotInheritable Class MainFormPR
         If frmTmp.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        frmTmp.Dispose()
     End Sub
 
     Private Sub RibbonButton48_Click(sender As Object, e As EventArgs) Handles RibbonButton48.Click
@@ -39,6 +41,7 @@ Partial Public NotInheritable Class MainFormPR
         If frmTmp.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        frmTmp.Dispose()
     End Sub
 
     Private Sub RibbonButton23_Click(sender As Object, e As EventArgs) Handles RibbonButton23.Click
@@ -47,6 +50,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Year = Val(RibbonNumericBox5.Text)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub State_SelectedIndexChanged(sender As Object, e As EventArgs) Handles StateComboBox.SelectedIndexChanged
@@ -264,6 +268,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox2.Text)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton77_Click(sender As Object, e As EventArgs) Handles RibbonButton77.Click
@@ -274,6 +279,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox2.Text)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton229_Click(sender As Object, e As EventArgs) Handles RibbonButton229.Click
@@ -297,10 +303,12 @@ Partial Public NotInheritable Class MainFormPR
             Dim frmTmp = New NY_NYS_45_25()
             If frmTmp.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            frmTmp.Dispose()
         Else
             Dim frmTmp = New NY_NYS_45_19()
             If frmTmp.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            frmTmp.Dispose()
         End If
     End Sub
 
@@ -328,6 +336,7 @@ Partial Public NotInheritable Class MainFormPR
             Dim frmTmp = New NY_NYS_45_ATT_19()
             If frmTmp.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            frmTmp.Dispose()
         End If
     End Sub
 
@@ -338,6 +347,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim frmTmp = New NY_NYS_1_26()
         If frmTmp.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        frmTmp.Dispose()
     End Sub
 
     Private Sub RibbonTab3_Select(sender As Object, e As EventArgs) Handles RibbonTab3.Select

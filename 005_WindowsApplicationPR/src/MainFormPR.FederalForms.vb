@@ -14,6 +14,7 @@ Partial Public NotInheritable Class MainFormPR
         If myForm.ShowDialog() = DialogResult.OK Then
 
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub RibbonButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton6.Click
@@ -29,6 +30,7 @@ Partial Public NotInheritable Class MainFormPR
             If myForm.ShowDialog() = DialogResult.OK Then
 
             End If
+            myForm.Dispose()
         End If
     End Sub
 
@@ -42,6 +44,7 @@ Partial Public NotInheritable Class MainFormPR
             If myForm.ShowDialog() = DialogResult.OK Then
 
             End If
+            myForm.Dispose()
         End If
     End Sub
 
@@ -55,6 +58,7 @@ Partial Public NotInheritable Class MainFormPR
             If myForm.ShowDialog() = DialogResult.OK Then
 
             End If
+            myForm.Dispose()
         End If
     End Sub
 
@@ -64,6 +68,7 @@ Partial Public NotInheritable Class MainFormPR
         If myForm.ShowDialog() = DialogResult.OK Then
 
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub RibbonButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton9.Click
@@ -199,6 +204,7 @@ Partial Public NotInheritable Class MainFormPR
         If activitiespersonnel.ShowDialog() = DialogResult.OK Then
 
         End If
+        activitiespersonnel.Dispose()
     End Sub
 
     Private Sub RibbonButton31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton31.Click
@@ -208,6 +214,7 @@ Partial Public NotInheritable Class MainFormPR
         If myForm.ShowDialog() = DialogResult.OK Then
 
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub RibbonButton30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton30.Click
@@ -215,6 +222,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim myform As New PR_NewEmployeeReport
         If myform.ShowDialog = DialogResult.OK Then
         End If
+        myform.Dispose()
     End Sub
 
     Private Sub RibbonButton40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton40.Click
@@ -222,6 +230,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim myform As New PR_VacationAndSickReport
         If myform.ShowDialog = DialogResult.OK Then
         End If
+        myform.Dispose()
     End Sub
 
     Private Sub RibbonButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton15.Click
@@ -276,6 +285,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_943_22()
@@ -285,6 +295,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_943_23()
@@ -294,6 +305,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_943_24()
@@ -303,6 +315,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_943_25()
@@ -312,6 +325,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_944_20()
@@ -326,6 +340,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_944_24()
@@ -335,6 +350,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_944_25()
@@ -344,6 +360,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_944_26()
@@ -353,6 +370,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = CInt(RibbonNumericBox6.Text)
         If myForm.ShowDialog() = DialogResult.OK Then
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub RibbonButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton19.Click
@@ -369,6 +387,7 @@ Partial Public NotInheritable Class MainFormPR
                 If Report.ShowDialog() = DialogResult.OK Then
 
                 End If
+                Report.Dispose()
             End If
         End If
     End Sub
@@ -401,6 +420,7 @@ Partial Public NotInheritable Class MainFormPR
                 If Report.ShowDialog() = DialogResult.OK Then
 
                 End If
+                Report.Dispose()
             End If
         End If
     End Sub
@@ -428,6 +448,7 @@ Partial Public NotInheritable Class MainFormPR
         If Report.ShowDialog() = DialogResult.OK Then
 
         End If
+        Report.Dispose()
     End Sub
 
     Private Sub OpenForm_PR_W2c_26()
@@ -437,6 +458,7 @@ Partial Public NotInheritable Class MainFormPR
         If Report.ShowDialog() = DialogResult.OK Then
 
         End If
+        Report.Dispose()
     End Sub
 
     Private Sub OpenForm_PR_W2c_23()
@@ -446,6 +468,7 @@ Partial Public NotInheritable Class MainFormPR
         If Report.ShowDialog() = DialogResult.OK Then
 
         End If
+        Report.Dispose()
     End Sub
 
     Private Sub RibbonButton326_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton326.Click
@@ -474,6 +497,7 @@ Partial Public NotInheritable Class MainFormPR
         If myForm.ShowDialog() = DialogResult.OK Then
 
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub OpenForm_PR_W3c_23()
@@ -483,6 +507,7 @@ Partial Public NotInheritable Class MainFormPR
         If myForm.ShowDialog() = DialogResult.OK Then
 
         End If
+        myForm.Dispose()
     End Sub
 
     Private Sub RibbonButton46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton46.Click
@@ -491,6 +516,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim myform As New PR_ChangeWCRate
         If myform.ShowDialog = DialogResult.OK Then
         End If
+        myform.Dispose()
     End Sub
 
 End Class

@@ -17,6 +17,7 @@ Partial Public NotInheritable Class MainFormPR
         ' inside the dialog itself.
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
     Private Sub RibbonButton153_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton153.Click
         Dim strPdfFilePath As String = String.Empty
@@ -44,6 +45,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim frm As New WI_UC101
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton215_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton215.Click
@@ -53,6 +55,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim frm As New WI_WT_7
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton198_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton198.Click
@@ -63,6 +66,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton197_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton197.Click
@@ -72,6 +76,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim frm As New OK_WTH10004
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton139_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton139.Click
@@ -85,6 +90,7 @@ Partial Public NotInheritable Class MainFormPR
             Dim frm As New LA_1201
             If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             End If
+            frm.Dispose()
         End If
     End Sub
 
@@ -102,16 +108,19 @@ Partial Public NotInheritable Class MainFormPR
             If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
             End If
+            frm.Dispose()
         ElseIf (g_Year > 2023) Then
             Dim frm As New RI_TX17_24
             If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
             End If
+            frm.Dispose()
         Else
             Dim frm As New RI_TX17
             If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
             End If
+            frm.Dispose()
         End If
 
     End Sub
@@ -130,6 +139,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton160_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton160.Click
@@ -140,6 +150,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton214_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton214.Click
@@ -150,6 +161,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton161_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton161.Click
@@ -160,6 +172,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton162_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton162.Click
@@ -170,6 +183,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton163_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton163.Click
@@ -180,6 +194,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton164_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton164.Click
@@ -190,6 +205,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton230_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton230.Click
@@ -226,6 +242,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Year = CInt(Val(RibbonNumericBox1.Text))
         If (PR_Report.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        PR_Report.Dispose()
     End Sub
 
     Private Sub RibbonButton239_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton239.Click
@@ -245,6 +262,7 @@ Partial Public NotInheritable Class MainFormPR
 
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -261,6 +279,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -274,6 +293,7 @@ Partial Public NotInheritable Class MainFormPR
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
         End If
+        frm.Dispose()
     End Sub
 
 
@@ -288,6 +308,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton225_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton225.Click
@@ -303,6 +324,7 @@ Partial Public NotInheritable Class MainFormPR
 
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -334,6 +356,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If (PR_Report.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        PR_Report.Dispose()
 
     End Sub
 
@@ -351,6 +374,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If (PR_Report.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        PR_Report.Dispose()
     End Sub
 
     Private Sub RibbonButton134_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton134.Click
@@ -368,6 +392,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim frm As New MD_MW508
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -379,6 +404,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If (PR_Report.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        PR_Report.Dispose()
     End Sub
 
     Private Sub RibbonButton131_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton131.Click
@@ -389,6 +415,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If (PR_Report.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        PR_Report.Dispose()
     End Sub
 
     Private Sub RibbonButton273_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton273.Click
@@ -399,6 +426,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If (PR_Report.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        PR_Report.Dispose()
     End Sub
 
     Private Sub RibbonButton144_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton144.Click
@@ -411,6 +439,7 @@ Partial Public NotInheritable Class MainFormPR
 
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
 
@@ -428,6 +457,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim PR_Report As New PR_ReportC1PrintDocument
         If (PR_Report.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        PR_Report.Dispose()
     End Sub
 
     Private Sub RibbonButton93_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton93.Click
@@ -448,6 +478,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Year = CInt(Val(RibbonNumericBox1.Text))
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton94_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton94.Click
@@ -461,6 +492,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Year = CInt(Val(RibbonNumericBox1.Text))
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton95_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton95.Click
@@ -486,6 +518,7 @@ Partial Public NotInheritable Class MainFormPR
         Dim frm As New PR_OvertimeCompensation
         If (frm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
         End If
+        frm.Dispose()
     End Sub
 
 End Class

@@ -21,6 +21,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton103_Click(sender As Object, e As EventArgs) Handles RibbonButton103.Click
@@ -31,6 +32,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton104_Click(sender As Object, e As EventArgs) Handles RibbonButton104.Click
@@ -41,6 +43,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton105_Click(sender As Object, e As EventArgs) Handles RibbonButton105.Click
@@ -51,6 +54,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton106_Click(sender As Object, e As EventArgs) Handles RibbonButton106.Click
@@ -61,6 +65,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton107_Click(sender As Object, e As EventArgs) Handles RibbonButton107.Click
@@ -85,12 +90,14 @@ Partial Public NotInheritable Class MainFormPR
                 If frm.ShowDialog() = DialogResult.OK Then
 
                 End If
+                frm.Dispose()
 
             Case 2024, 2025, 2026
                 Dim frm = New IL_941_24
                 If frm.ShowDialog() = DialogResult.OK Then
 
                 End If
+                frm.Dispose()
             Case Else
 
         End Select
@@ -122,6 +129,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton112_Click(sender As Object, e As EventArgs) Handles RibbonButton112.Click
@@ -132,6 +140,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton116_Click(sender As Object, e As EventArgs) Handles RibbonButton116.Click
@@ -142,6 +151,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -153,6 +163,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -164,6 +175,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton253_Click(sender As Object, e As EventArgs) Handles RibbonButton253.Click
@@ -191,6 +203,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton255_Click(sender As Object, e As EventArgs) Handles RibbonButton255.Click
@@ -202,6 +215,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton120_Click(sender As Object, e As EventArgs) Handles RibbonButton120.Click
@@ -214,6 +228,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton123_Click(sender As Object, e As EventArgs) Handles RibbonButton123.Click 'Him mnr 2tp
@@ -227,6 +242,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton125_Click(sender As Object, e As EventArgs) Handles RibbonButton125.Click
@@ -237,6 +253,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton256_Click(sender As Object, e As EventArgs) Handles RibbonButton256.Click 'MI W-4VC
@@ -248,6 +265,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton257_Click(sender As Object, e As EventArgs) Handles RibbonButton257.Click
@@ -259,6 +277,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton258_Click(sender As Object, e As EventArgs) Handles RibbonButton258.Click
@@ -270,6 +289,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton259_Click(sender As Object, e As EventArgs) Handles RibbonButton259.Click
@@ -281,6 +301,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton129_Click(sender As Object, e As EventArgs) Handles RibbonButton129.Click
@@ -294,6 +315,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton127_Click(sender As Object, e As EventArgs) Handles RibbonButton127.Click 'MA_M_941
@@ -304,6 +326,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -315,6 +338,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
 
     End Sub
     Private Sub RibbonButton128_Click(sender As Object, e As EventArgs) Handles RibbonButton128.Click
@@ -325,6 +349,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton260_Click(sender As Object, e As EventArgs) Handles RibbonButton260.Click
@@ -335,6 +360,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton150_Click(sender As Object, e As EventArgs) Handles RibbonButton150.Click
@@ -346,6 +372,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton157_Click(sender As Object, e As EventArgs) Handles RibbonButton157.Click
@@ -363,6 +390,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton156_Click(sender As Object, e As EventArgs) Handles RibbonButton156.Click 'NC_NCUI_101
@@ -373,6 +401,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton261_Click(sender As Object, e As EventArgs) Handles RibbonButton261.Click
@@ -383,6 +412,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If frm.ShowDialog() = DialogResult.OK Then
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -395,6 +425,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton265_Click(sender As Object, e As EventArgs) Handles RibbonButton265.Click
@@ -406,6 +437,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton267_Click(sender As Object, e As EventArgs) Handles RibbonButton267.Click
@@ -417,6 +449,7 @@ Partial Public NotInheritable Class MainFormPR
         If frm.ShowDialog() = DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton269_Click(sender As Object, e As EventArgs) Handles RibbonButton269.Click
@@ -427,6 +460,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If frm.ShowDialog() = DialogResult.OK Then
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -438,6 +472,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If frm.ShowDialog() = DialogResult.OK Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton272_Click(sender As Object, e As EventArgs) Handles RibbonButton272.Click
@@ -448,6 +483,7 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If frm.ShowDialog() = DialogResult.OK Then
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub RibbonButton274_Click(sender As Object, e As EventArgs) Handles RibbonButton274.Click
@@ -458,5 +494,6 @@ Partial Public NotInheritable Class MainFormPR
         g_Quarter = RibbonNumericBox2.Text
         If frm.ShowDialog() = DialogResult.OK Then
         End If
+        frm.Dispose()
     End Sub
 End Class

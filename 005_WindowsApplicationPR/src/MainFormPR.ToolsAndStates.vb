@@ -31,6 +31,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton39.Click 'EMPLOYEE TIMESHEET
@@ -39,6 +40,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton41.Click 'MISC TAXES REPORT
@@ -47,6 +49,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton43.Click 'Employer Annual SUI Report
@@ -55,6 +58,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton44.Click 'Employer Annual SWT Report
@@ -63,6 +67,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton45.Click 'LABOR CONTRACTORS REPORT
@@ -71,6 +76,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #End Region
@@ -99,6 +105,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton208_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton208.Click 'School District Tax Report
@@ -111,6 +118,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton218_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton218.Click 'WA_IndustrialInsurance.Click
@@ -121,6 +129,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #End Region
@@ -164,6 +173,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton311_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton311.Click 'UnPostToGL
@@ -172,6 +182,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #End Region
@@ -184,6 +195,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton312_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton312.Click 'Timecard Activities
@@ -192,6 +204,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton313_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton313.Click 'Timecard Setup
@@ -200,6 +213,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #End Region
@@ -218,6 +232,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton314_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton314.Click 'Email
@@ -225,6 +240,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton315_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton315.Click 'Client Entries Template
@@ -232,6 +248,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #End Region
@@ -243,6 +260,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 
@@ -256,6 +274,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #Region "State"
@@ -268,6 +287,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton168_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton168.Click
@@ -278,6 +298,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton169_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton169.Click
@@ -288,6 +309,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton81.Click
@@ -324,6 +346,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton147_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton147.Click
@@ -339,6 +362,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton138_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton138.Click
@@ -356,6 +380,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton221_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton221.Click
@@ -366,6 +391,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton222_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton222.Click
@@ -376,6 +402,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton224_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton224.Click
@@ -386,6 +413,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton223_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton223.Click
@@ -395,6 +423,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton18_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton18.Click
@@ -404,6 +433,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -421,6 +451,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -444,6 +475,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton287_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton287.Click
@@ -454,6 +486,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton291_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton291.Click
@@ -465,6 +498,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton183_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton183.Click
@@ -475,6 +509,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton184_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton184.Click
@@ -485,6 +520,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub RibbonButton185_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton185.Click
@@ -499,6 +535,7 @@ Partial Public NotInheritable Class MainFormPR
             If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             End If
+            f.Dispose()
         End If
     End Sub
 
@@ -513,6 +550,7 @@ Partial Public NotInheritable Class MainFormPR
             If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             End If
+            f.Dispose()
         End If
     End Sub
 
@@ -541,6 +579,7 @@ Partial Public NotInheritable Class MainFormPR
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #End Region
