@@ -129,7 +129,7 @@ Partial Friend Class NY_NYS_45_25
     End Sub
     ''' <summary>
     ''' Draws the pages in order into one document, saves it under the company's Reports folder and
-    ''' waits for the viewer. The Finally block deletes the file and disposes the document whether
+    ''' waits for the viewer. The Finally block deletes the file and clears the document whether
     ''' or not viewing succeeded.
     ''' </summary>
     Private Sub ActPrint_Click(sender As System.Object, e As System.EventArgs) Handles ActPrint.Click
@@ -154,7 +154,7 @@ Partial Friend Class NY_NYS_45_25
             If File.Exists(strFileName_temp) Then
                 My.Computer.FileSystem.DeleteFile(strFileName_temp)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
 
     End Sub

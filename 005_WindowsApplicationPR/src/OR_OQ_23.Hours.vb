@@ -90,7 +90,7 @@ Partial Friend Class OR_OQ_23
             If System.IO.File.Exists(_Path) = True Then
                 My.Computer.FileSystem.DeleteFile(_Path)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

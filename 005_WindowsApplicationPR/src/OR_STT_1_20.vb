@@ -274,7 +274,7 @@ Partial Class OR_STT_1_20
                 My.Computer.FileSystem.DeleteFile(PDFFileName)
             End If
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

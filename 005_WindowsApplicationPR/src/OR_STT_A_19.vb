@@ -245,7 +245,7 @@ Friend Class OR_STT_A_19
                 My.Computer.FileSystem.DeleteFile(strFile)
             End If
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
 
         End Try
 

@@ -131,7 +131,7 @@ Friend Class OR_STT_V_19
             If File.Exists(strReportFile) Then
                 My.Computer.FileSystem.DeleteFile(strReportFile)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
 
     End Sub

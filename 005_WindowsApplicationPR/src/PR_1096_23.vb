@@ -354,7 +354,7 @@ Friend Class PR_1096_23
             If System.IO.File.Exists(strStatementFileName) Then
                 My.Computer.FileSystem.DeleteFile(strStatementFileName)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

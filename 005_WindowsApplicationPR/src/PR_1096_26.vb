@@ -356,7 +356,7 @@ Friend Class PR_1096_26
                 My.Computer.FileSystem.DeleteFile(strNamePDF)
             End If
 
-            Me.C1PdfDocument1.Dispose()
+            Me.C1PdfDocument1.Clear()
         End Try
     End Sub
 

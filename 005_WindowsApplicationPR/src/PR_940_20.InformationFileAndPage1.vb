@@ -81,7 +81,7 @@ Partial Class PR_940_20
                 My.Computer.FileSystem.DeleteFile(strTempFile)
             End If
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
 
             ' The XML export is offered only for the licensed module set. It comes after the PDF
             ' has been deleted, and it is offered even when printing failed.

@@ -50,7 +50,7 @@ Partial Class PR_940_23
             ' The PDF exists only for viewing. It is deleted in Finally whether printing succeeded
             ' or failed, so nothing is left in the Form folder.
             If File.Exists(FileSave) Then My.Computer.FileSystem.DeleteFile(FileSave)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
 
             ' The EFW2 prompt sits in Finally, so it is offered even when building or saving the
             ' PDF raised an error.

@@ -65,7 +65,7 @@ Partial Class PR_940_25
             ' This is in Finally, so the temporary PDF is removed whether printing succeeded or
             ' failed.
             If File.Exists(strPDFFileName) Then My.Computer.FileSystem.DeleteFile(strPDFFileName)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
             ' The XML prompt is also in Finally, so it appears even after a print error.
             If (flagEmail = True) Then
                 Dim ErrorMsg As New ErrorForm

@@ -52,7 +52,7 @@ Partial Class PR_940_26
             If File.Exists(myPDFFileName) Then
                 My.Computer.FileSystem.DeleteFile((myPDFFileName))
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
             ' This runs inside Finally, so the offer to write the XML file appears even when
             ' printing failed.
             If blnDNR = True Then

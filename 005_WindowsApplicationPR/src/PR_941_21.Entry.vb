@@ -319,7 +319,7 @@ Partial Class PR_941_21
             If IO.File.Exists(strFileOutputPath) Then
                 My.Computer.FileSystem.DeleteFile(strFileOutputPath)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
             ' This runs in Finally, so the filing prompt appears even when printing failed.
             If blnCheckCustomerType = True Then
                 Dim objFlag As New ErrorForm

@@ -219,7 +219,7 @@ Partial Class PR_941_21_Q2
         Finally
             If System.IO.File.Exists(strFileName) Then My.Computer.FileSystem.DeleteFile(strFileName)
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
 
             ' This is in Finally, so the electronic-file offer appears even when printing failed.
             If blnCheckFlag Then

@@ -289,8 +289,8 @@ Partial Class PR_941_22
             If System.IO.File.Exists(strPdfFileName) = True Then
                 My.Computer.FileSystem.DeleteFile(strPdfFileName)
             End If
-            ' The PDF document is disposed on every exit path, including after an error.
-            Me.C1PdfDocument1.Dispose()
+            ' The PDF document is cleared on every exit path, including after an error.
+            Me.C1PdfDocument1.Clear()
         End Try
     End Sub
 

@@ -233,7 +233,7 @@ Partial Class PR_941_23
                 My.Computer.FileSystem.DeleteFile(strDocFileName)
             End If
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

@@ -240,7 +240,7 @@ Partial Class PR_941_24
 
                 My.Computer.FileSystem.DeleteFile(m_strOutputFile)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 End Class

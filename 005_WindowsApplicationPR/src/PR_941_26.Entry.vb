@@ -283,7 +283,7 @@ Partial Class PR_941_26
             ' so it exists only while it is being reviewed.
             If System.IO.File.Exists(strDestinationFullPath) Then My.Computer.FileSystem.DeleteFile(strDestinationFullPath)
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

@@ -68,7 +68,7 @@ Partial Friend Class PR_943_21
             If File.Exists(FilePath_For_PDF) Then
                 My.Computer.FileSystem.DeleteFile(FilePath_For_PDF)
             End If
-            Call C1PdfDocument1.Dispose()
+            Call C1PdfDocument1.Clear()
         End Try
     End Sub
 

@@ -64,7 +64,7 @@ Partial Friend Class PR_943_22
             MsgBox("f943_22.pdf," & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
             If System.IO.File.Exists(strFileName) = True Then My.Computer.FileSystem.DeleteFile(strFileName)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
 
     End Sub

@@ -42,7 +42,7 @@ Partial Friend Class PR_943_23
             ' Finally also runs after the Return statements and after an error. The Exists check
             ' skips the delete when Save never created the file.
             If File.Exists(strFilename) Then My.Computer.FileSystem.DeleteFile(strFilename)
-            Me.C1PdfDocument1.Dispose()
+            Me.C1PdfDocument1.Clear()
         End Try
     End Sub
     ''' <summary>

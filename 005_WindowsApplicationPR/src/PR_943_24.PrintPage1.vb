@@ -41,7 +41,7 @@ Partial Friend Class PR_943_24
             If IO.File.Exists(NewDocument) Then
                 My.Computer.FileSystem.DeleteFile(NewDocument)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
 
     End Sub

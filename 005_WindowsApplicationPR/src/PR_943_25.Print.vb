@@ -36,7 +36,7 @@ Partial Friend Class PR_943_25
             ' This runs after StartAndWaitProcess returns or after an error, so no copy of the
             ' file is left on disk.
             If File.Exists(nDestFile) Then My.Computer.FileSystem.DeleteFile(nDestFile)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

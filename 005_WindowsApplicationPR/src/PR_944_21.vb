@@ -355,7 +355,7 @@ Partial Class PR_944_21
             If IO.File.Exists(file_name) Then
                 My.Computer.FileSystem.DeleteFile(file_name)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 End Class

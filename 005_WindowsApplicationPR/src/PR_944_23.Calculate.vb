@@ -264,7 +264,7 @@ Partial Class PR_944_23
         Finally
             If IO.File.Exists(strFilename) Then My.Computer.FileSystem.DeleteFile(strFilename)
 
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

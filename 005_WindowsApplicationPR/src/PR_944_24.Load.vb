@@ -345,7 +345,7 @@ Partial Friend Class PR_944_24
             If File.Exists(strPDFFileName) Then
                 My.Computer.FileSystem.DeleteFile(strPDFFileName)
             End If
-            Me.C1PdfDocument1.Dispose()
+            Me.C1PdfDocument1.Clear()
         End Try
 
     End Sub

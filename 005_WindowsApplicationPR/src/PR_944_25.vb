@@ -333,7 +333,7 @@ TextBox70.Leave
             ' The PDF is deleted whether or not saving or viewing succeeded, so no copy stays in
             ' the company folder.
             If System.IO.File.Exists(pdfPath944) = True Then My.Computer.FileSystem.DeleteFile(pdfPath944)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

@@ -332,7 +332,7 @@ Partial Class PR_944_26
         Finally
             ' The PDF is removed once StartAndWaitProcess returns, and also after a failure.
             If File.Exists(strFileSource) Then : My.Computer.FileSystem.DeleteFile(strFileSource) : End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
 

@@ -157,7 +157,7 @@ Partial Class RI_TX17_25
             ' The file is deleted in every case, once StartAndWaitProcess returns or the save
             ' fails.
             If System.IO.File.Exists(FullFileName) = True Then My.Computer.FileSystem.DeleteFile(FullFileName)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
 
 

@@ -163,7 +163,7 @@ Class SC_UCE_120
             If Exists(_PDACopyReportFilePath_) Then
                 My.Computer.FileSystem.DeleteFile(_PDACopyReportFilePath_)
             End If
-            Call C1PdfDocument1.Dispose()
+            Call C1PdfDocument1.Clear()
         End Try
 
     End Sub

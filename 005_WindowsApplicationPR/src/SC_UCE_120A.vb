@@ -65,7 +65,7 @@ Partial Class SC_UCE_120A
             If IO.File.Exists(_PDFFileOutput) Then
                 My.Computer.FileSystem.DeleteFile(_PDFFileOutput)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
     Private Sub PrintPage()

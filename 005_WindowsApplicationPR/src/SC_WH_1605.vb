@@ -117,7 +117,7 @@ Partial Class SC_WH_1605
             ' The PDF is deleted in Finally, so the viewer started by StartAndWaitProcess must be
             ' done with the file before it returns.
             If IO.File.Exists(FilePath) Then My.Computer.FileSystem.DeleteFile(FilePath)
-            Me.C1PdfDocument1.Dispose()
+            Me.C1PdfDocument1.Clear()
         End Try
 
     End Sub

@@ -162,7 +162,7 @@ Class SC_WH_1606
             If File.Exists(filename) Then
                 My.Computer.FileSystem.DeleteFile(filename)
             End If
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
     End Sub
     Private Sub PrintPage()
