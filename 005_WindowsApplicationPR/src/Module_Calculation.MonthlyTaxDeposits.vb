@@ -14,7 +14,7 @@ Partial Module Module_Calculation
     ''' <summary>
     ''' Sums TaxAmount of deposit checks (CheckType 3) dated from datFirstDay to datLastDay
     ''' inclusive whose tax Year equals intYear. Only the deposit descriptions that belong to
-    ''' taxType are counted. Any error returns 0, which looks the same as having no deposits.
+    ''' taxType are counted. Any error is shown and returns 0.
     ''' </summary>
     Friend Function GetTaxesDepositPaidByMonth(intYear As Integer,
                            datFirstDay As Date,
@@ -136,6 +136,8 @@ Partial Module Module_Calculation
             End If
             Return result
         Catch ex As Exception
+            ' Shown, not thrown: VA_6 calls this from its Load with no handler.
+            MsgBox(ex.Message)
             Return 0
         Finally
             db.Dispose()
