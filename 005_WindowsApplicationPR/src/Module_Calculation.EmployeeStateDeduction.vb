@@ -38,8 +38,8 @@ Partial Module Module_Calculation
             ' keeps decAmount at zero in that case.
             If decSum.HasValue Then decAmount = decSum.Value
         Catch ex As Exception
-            ' A failed lookup also returns zero, which callers cannot tell apart from no matching
-            ' deductions.
+            ' A failed lookup is shown, and zero is returned.
+            MsgBox(ex.Message)
             decAmount = 0
         End Try
 
