@@ -386,10 +386,10 @@ Partial Module Module_Calculation
                                         '>>>>>>>>>> *1 Comment: Accumulated by hour
                                         If dtFilterAdd(0).Item(4) <> 0 AndAlso dtFilterAdd(0).Item(5) <> 0 Then
                                             ' This follows the same per-hour rule as vacation type
-                                            ' 1, e.g. 520 hours / 40 * 2 = 26, capped at position
-                                            ' 6.
+                                            ' 1, e.g. 520 hours / 40 * 2 = 26, capped at a positive
+                                            ' position 6.
                                             intTemp = (intSickAccumulated / dtFilterAdd(0).Item(4)) * dtFilterAdd(0).Item(5)
-                                            intSickAccumulated = IIf(intTemp > dtFilterAdd(0).Item(6), dtFilterAdd(0).Item(6), intTemp)
+                                            intSickAccumulated = IIf(dtFilterAdd(0).Item(6) > 0 AndAlso intTemp > dtFilterAdd(0).Item(6), dtFilterAdd(0).Item(6), intTemp)
 
                                         Else
                                             intSickAccumulated = IIf(dtFilterAdd(0).Item(6) <> 0, dtFilterAdd(0).Item(6), intSickAccumulated)
