@@ -330,11 +330,11 @@ Partial Module Module_Calculation
                                     Else
                                         If rows_PR_Vacation(0)(4) <> 0 AndAlso rows_PR_Vacation(0)(5) <> 0 Then
                                             ' Scales accumulated hours by column 5 per column 4,
-                                            ' then caps the result at column 6. The Double result
+                                            ' then caps the result at a positive column 6. The Double result
                                             ' is rounded to even when stored in an Integer: 90 /
                                             ' 40 * 2 = 4.5 becomes 4.
                                             intEarn = (intVacAccumulated / rows_PR_Vacation(0)(4)) * rows_PR_Vacation(0)(5)
-                                            intVacAccumulated = IIf(intEarn > rows_PR_Vacation(0)(6), rows_PR_Vacation(0)(6), intEarn)
+                                            intVacAccumulated = IIf(rows_PR_Vacation(0)(6) > 0 AndAlso intEarn > rows_PR_Vacation(0)(6), rows_PR_Vacation(0)(6), intEarn)
                                         Else
                                             ' Without both ratio columns, a non-zero column 6
                                             ' replaces accumulated outright.
@@ -424,7 +424,7 @@ Partial Module Module_Calculation
                                     Else
                                         If rows_PR_Sick(0)(4) <> 0 AndAlso rows_PR_Sick(0)(5) <> 0 Then
                                             intEarn = (intSickAccumulated / rows_PR_Sick(0)(4)) * rows_PR_Sick(0)(5)
-                                            intSickAccumulated = IIf(intEarn > rows_PR_Sick(0)(6), rows_PR_Sick(0)(6), intEarn)
+                                            intSickAccumulated = IIf(rows_PR_Sick(0)(6) > 0 AndAlso intEarn > rows_PR_Sick(0)(6), rows_PR_Sick(0)(6), intEarn)
                                         Else
                                             intSickAccumulated = IIf(rows_PR_Sick(0)(6) <> 0, rows_PR_Sick(0)(6), intSickAccumulated)
                                         End If
