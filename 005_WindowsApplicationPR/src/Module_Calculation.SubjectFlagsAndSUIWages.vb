@@ -136,8 +136,7 @@ Partial Module Module_Calculation
                                     sumforState = 0 : balanceState = 0
                                     strFilter = "EmployeeNumber = " + reader.Item("EmployeeNumber").ToString
                                     FWT = dtDeduction.Select(strFilter, "")
-                                    ' When column 62 is null, flagcontinous keeps its value from
-                                    ' the previous row.
+                                    flagcontinous = False
                                     If Not IsDBNull(rowQuarterlyDeduction(0).Item(62)) Then flagcontinous = CBool(rowQuarterlyDeduction(0).Item(62))
                                     For irow = 0 To FWT.GetUpperBound(0)
                                         strFilter = "EmployeeNumber =" + FWT(irow)(0).ToString + " AND AccumDeduct_EndDate = #" + CDate(FWT(irow).Item("ACCUM_EndDate")).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "# AND ACCUM_Type = " + FWT(irow).Item("ACCUM_Type").ToString
