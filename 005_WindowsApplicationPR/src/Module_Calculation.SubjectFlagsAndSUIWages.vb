@@ -87,8 +87,8 @@ Partial Module Module_Calculation
                                " ORDER BY ACCUM_EndDate, EmployeeNumber, ACCUM_Type"
             Dim dtDeduction As DataTable = QueryDatabaseForTable("PR_Deduction_Table", strSelect)
             strSelect = "SELECT * FROM PR_Payroll_Deduction_Table" +
-                            " WHERE AccumDeduct_EndDate >= '" + datFirstDayThisYear.ToShortDateString + "' AND " +
-                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToShortDateString + "' AND " +
+                            " WHERE AccumDeduct_EndDate >= '" + datFirstDayThisYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
                                   "STATE = '" + Replace(strState, "'", "''") + "' " +
                             " ORDER BY AccumDeduct_EndDate, ACCUM_Type, EmployeeNumber, STATE"
             Dim dtPayrollDeduceTable As DataTable = QueryDatabaseForTable("PR_Previous_Payroll_Deduction_Table", strSelect)            'Along with state code.
@@ -108,14 +108,14 @@ Partial Module Module_Calculation
             ' every employee's rows do.
             If Not IsNothing(strEmployeeID) Then
                 strSelect = "SELECT * FROM PR_Payroll_Deduction_Table " +
-                           " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToShortDateString + "' AND " +
-                                 "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToShortDateString + "' " +
+                           " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                                 "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' " +
                                  " AND EmployeeNumber = '" + Replace(strEmployeeID, "'", "''") + "'" +
                            " ORDER BY AccumDeduct_EndDate, ACCUM_Type, EmployeeNumber, STATE"
             Else
                 strSelect = "SELECT * FROM PR_Payroll_Deduction_Table " +
-                            " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToShortDateString + "' AND " +
-                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToShortDateString + "'" +
+                            " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "'" +
                             " ORDER BY AccumDeduct_EndDate, ACCUM_Type, EmployeeNumber, STATE"
             End If
             Dim reader As SqlCeDataReader
