@@ -58,7 +58,7 @@ Partial Module Module_Calculation
     End Sub
     ''' <summary>
     ''' Fills the caller's dictionary with twelve subject flags per pay or deduction item. Errors
-    ''' are swallowed, so the dictionary may come back partly filled or empty.
+    ''' are passed on to the caller.
     ''' </summary>
     Friend Sub LoadSubjectFlagsInformation(ByRef dictionaryPayAndPreTax As Dictionary(Of Long, Integer()))
         Dim arryRows As DataRow()
@@ -86,9 +86,9 @@ Partial Module Module_Calculation
                                 arryRows = datPayCodes.Select(strWorkOn)
                                 If arryRows.Length <> 0 Then
                                     ' The key is this table's ID, not PreTaxCodeID. A duplicate ID
-                                    ' throws, and the empty Catch stops loading the remaining
-                                    ' rows. A row whose PreTaxCodeID matches no code is skipped
-                                    ' and gets no entry.
+                                    ' throws, and the error is passed on to the caller. A row
+                                    ' whose PreTaxCodeID matches no code is skipped and gets no
+                                    ' entry.
                                     dictionaryPayAndPreTax.Add(CLng(hReader("ID")), New Integer(11) {arryRows(0)(0),
                                                                                                      arryRows(0)(1),
                                                                                                      arryRows(0)(2),
@@ -127,6 +127,7 @@ Partial Module Module_Calculation
                         Loop
                     End Using
                 Catch ex As System.Exception
+                    Throw
 
                 Finally
                     conn.Close()
@@ -278,7 +279,7 @@ Partial Module Module_Calculation
                                     ' curTotalWages only once.
                                     curReturn = 0.0
 
-                                    strWorkOn = "WHERE CheckID = " & hReader("CheckID").ToString()
+                                    strWorkOn = "CheckID = " & hReader("CheckID").ToString()
                                     arryRows = datPayrollPeriodDetail.Select(strWorkOn, "CheckID ASC")
 
 
