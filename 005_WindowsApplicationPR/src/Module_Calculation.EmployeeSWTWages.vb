@@ -12,7 +12,7 @@ Partial Module Module_Calculation
     Friend Function GetSWTWagesAmountExept1099ForEmployee(ByVal strEmployeeID As String, ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal strState As String) As Decimal
         Dim decReturnValue As Decimal = 0
         Try
-            Dim databasecontext As New MyDatabaseContext(g_strConnectionString)
+            Using databasecontext As New MyDatabaseContext(g_strConnectionString)
             ' The query only reads, so change tracking is switched off.
             databasecontext.ObjectTrackingEnabled = False
             ' Both the pay type and the employee must carry the SWT flag. Sum is nullable because
@@ -35,6 +35,7 @@ Partial Module Module_Calculation
             End If
 
             Return decReturnValue
+            End Using
 
         Catch ex As Exception
             ' Errors are passed to the caller so they are not mistaken for having no wages.
