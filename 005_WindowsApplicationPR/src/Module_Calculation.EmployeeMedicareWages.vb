@@ -8,7 +8,7 @@ Partial Module Module_Calculation
         Dim dtEnd As Date = Date.Parse("12/31/" & strYear, System.Globalization.CultureInfo.InvariantCulture)
         Dim decData As Decimal = 0
 
-        Dim cont As New MyDatabaseContext(g_strConnectionString)
+        Using cont As New MyDatabaseContext(g_strConnectionString)
         ' The context is only read here, so change tracking is turned off.
         cont.ObjectTrackingEnabled = False
 
@@ -95,6 +95,7 @@ Partial Module Module_Calculation
             MsgBox(ex.Message)
             Return 0
         End Try
+        End Using
     End Function
 
 End Module
