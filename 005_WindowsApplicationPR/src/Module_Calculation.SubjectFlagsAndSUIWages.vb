@@ -9,7 +9,7 @@ Partial Module Module_Calculation
     Friend Function GetPayTypeSubjectFlag(ByVal strID As String, SubjectType As PR_Subject) As Boolean
         Dim blo As Boolean = False
         Try
-            Dim _db As New MyDatabaseContext(g_strConnectionString)
+            Using _db As New MyDatabaseContext(g_strConnectionString)
             _db.ObjectTrackingEnabled = False
             ' First throws when no pay type matches; the Catch turns that into False.
             Dim pay_code = (From pt In _db.PR_PayType Where pt.IdDescription = CDbl(strID)).First
@@ -34,6 +34,7 @@ Partial Module Module_Calculation
                         blo = CBool(pay_code.WC)
                 End Select
             End If
+            End Using
             Return blo
         Catch ex As Exception
             Return False
@@ -46,7 +47,7 @@ Partial Module Module_Calculation
     Friend Function GetPreTaxSubjectFlag(ByVal strID As String, SubjectType As PR_Subject) As Boolean
         Dim blo As Boolean = False
         Try
-            Dim _db As New MyDatabaseContext(g_strConnectionString)
+            Using _db As New MyDatabaseContext(g_strConnectionString)
             _db.ObjectTrackingEnabled = False
             Dim pre_id = (From pt In _db.PR_PreTaxDeduction Where pt.IdDescription = CDbl(strID)).FirstOrDefault
             If pre_id IsNot Nothing Then
@@ -55,6 +56,7 @@ Partial Module Module_Calculation
                         blo = CBool(pre_id.WC)
                 End Select
             End If
+            End Using
             Return blo
         Catch ex As Exception
             Return False
