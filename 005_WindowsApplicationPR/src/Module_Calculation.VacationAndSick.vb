@@ -29,6 +29,7 @@ Partial Module Module_Calculation
                          Where EmpInfo.Id.Equals(strEmployeeID)
                          Select EmpInfo
         Dim resEmp As PR_EmployeeInfo = objEmpInfo.FirstOrDefault()
+        myDBContext.Dispose()
         If Not IsNothing(resEmp) Then
             ' This period count is the divisor for vacation type 0 when position 7 is set.
             intAsOfPayPeriod = CType(listPayPeriodInYear(resEmp.PayPeriod), Integer)
