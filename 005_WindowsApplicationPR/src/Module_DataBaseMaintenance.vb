@@ -137,7 +137,7 @@ Module Module_DataBaseMaintenance
 
                                 ' Only a TaxReason of 2 shows 甲. Any other value writes an empty
                                 ' string to column 7.
-                                If sqlDataReader("TaxReason") = 2 Then
+                                If Not IsDBNull(sqlDataReader("TaxReason")) AndAlso sqlDataReader("TaxReason") = 2 Then
                                     fg(fg.Rows.Count - 1, 7) = "甲"
                                 Else
                                     fg(fg.Rows.Count - 1, 7) = ""
