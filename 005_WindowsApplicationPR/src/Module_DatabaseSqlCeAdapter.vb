@@ -47,12 +47,13 @@ Friend Class Module_DatabaseSqlCeAdapter
     End Function
     '--------------------------------------------------------------------------
     Friend Sub ExecuteNonQuery(ByVal queryCommand As String)
-        ' Errors are swallowed here, so the caller cannot tell whether the statement ran.
+        ' Errors are passed on to the caller, so it can tell whether the statement ran.
         Try
             Dim sqlCommand As New SqlCeCommand(queryCommand, sqlConnection)
             sqlConnection.Open()
             sqlCommand.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             sqlConnection.Close()
         End Try
