@@ -19,15 +19,15 @@ Module Module_EFTPS
         ' The upper bound is inclusive here, so lines dated on datLastDay are read into dt1 and
         ' dt2. The employee query below also uses an inclusive BETWEEN.
         strCommand = "SELECT PostDate2 ,DetailsAmountBC ,PartySubjectID ,ProjectID ,IsIdentityDoc ,LedgerID ,LineNumber FROM GL_LedgerDetails WHERE " &
-                     "(PostDate2 >= #" & datFirstYearDay.ToShortDateString & "#) " &
-                     "AND (PostDate2 <=#" & datLastDay.ToShortDateString & "#) " &
+                     "(PostDate2 >= '" & datFirstYearDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " &
+                     "AND (PostDate2 <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " &
                      "AND (LINETYPE = 9)"
 
         Dim dt1 As DataTable = QueryDatabaseForTable("dt1", strCommand)
 
         strCommand = "SELECT DetailsAmountBC, LedgerID ,LineNumber ,PostDate2 ,AccountID, IsAccount, AccountDesc, PartySubjectID, LineType FROM GL_LedgerDetails WHERE " &
-                     "(PostDate2 >= #" & datFirstYearDay.ToShortDateString & "#) " &
-                     "AND (PostDate2 <=#" & datLastDay.ToShortDateString & "#) "
+                     "(PostDate2 >= '" & datFirstYearDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " &
+                     "AND (PostDate2 <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') "
 
         Dim dt2 As DataTable = QueryDatabaseForTable("dt2", strCommand)
 
