@@ -38,8 +38,8 @@ Module Module_IL
 
         'AdvPayInfo
         dtWhere = "SELECT Sequence, Adv_PayInfoID, HoursIncluded, Advanced_PayTypeHourID FROM adv_paysetup " _
-                     & "WHERE (TransDate >= N'" & datFirstDay.ToShortDateString & "') " _
-                     & "AND (TransDate <= N'" & datLastDay.ToShortDateString & "') " _
+                     & "WHERE (TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
+                     & "AND (TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
                      & "AND (State = N'" & strState & "') "
 
         Dim dt_adv_paysetup As DataTable = QueryDatabaseForTable("adv_paysetup", dtWhere)
@@ -49,8 +49,8 @@ Module Module_IL
                      & "FROM salary_report_paycode INNER JOIN " _
                       & "salary_paycodes ON salary_report_paycode.PaycodeID = salary_paycodes.PaycodeID INNER JOIN " _
                       & "salary_paycodesoutputmethods ON salary_paycodes.OutputMethodID1 = salary_paycodesoutputmethods.OutputMethodID " _
-                     & "WHERE (salary_report_paycode.TransDate >= N'" & datFirstDay.ToShortDateString & "') " _
-                     & "AND (salary_report_paycode.TransDate <= N'" & datLastDay.ToShortDateString & "') " _
+                     & "WHERE (salary_report_paycode.TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
+                     & "AND (salary_report_paycode.TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
                      & "AND (salary_report_paycode.ReportID = N'IL') AND salary_paycodesoutputmethods.Name <> N'' AND salary_paycodes.State = N'" & strState & "' " _
                      & "ORDER BY salary_paycodes.MSG_PrintID"
 
@@ -103,7 +103,7 @@ Module Module_IL
                                & "salary_employee.G_L_Number ,salary_employee.EmployeeNum, salary_employee.IsAgency , salary_employee.MSG_G_L_Number, salary_Employee.SS , salary_employee.ProcessYear , salary_employee.ProcessQuarter, " _
                                & "salary_report_transaction.Transdate, salary_report_transaction.TransAmount ,salary_report_transaction.PaycodeID , salary_report_transaction.PP ,salary_report_transaction.HourTypeID , salary_report_transaction.SecondaryAmount , salary_report_transaction.TaxState , salary_report_transaction.SUIState " _
                                & "FROM salary_report_transaction INNER JOIN salary_employee ON salary_report_transaction.EmployeeNum = salary_employee.EmployeeNum " _
-                               & "WHERE salary_report_transaction.TransDate >= N'" & datFirstDay.ToShortDateString & "' AND salary_report_transaction.TransDate <= N'" & datLastDay.ToShortDateString & "' "
+                               & "WHERE salary_report_transaction.TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND salary_report_transaction.TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' "
 
         Using cn As New SqlServerCe.SqlCeConnection(g_strConnectionString)
             Using cmd As New SqlServerCe.SqlCeCommand(dtWhere, cn)
@@ -181,8 +181,8 @@ Module Module_IL
                                                 ' True. The amount counts only when column 6 equals
                                                 ' that result. For example, a 2 counts the amount
                                                 ' only where column 6 is False.
-                                                bolIncludeInReport = CBool(IIf(datIncludeInfo(0).Item(1) = 2, False, True))
-                                                If datIncludeInfo(0).Item(6) = bolIncludeInReport Then
+                                                If datIncludeInfo.Length <> 0 Then bolIncludeInReport = CBool(IIf(datIncludeInfo(0).Item(1) = 2, False, True))
+                                                If datIncludeInfo.Length <> 0 AndAlso datIncludeInfo(0).Item(6) = bolIncludeInReport Then
                                                     dblAmount += datAdvPayInfo(lngCnt).Item(11)
                                                 End If
                                             End If
