@@ -63,18 +63,18 @@ Module Module_FL
 
         strQuery = String.Empty
 
-        ' Dates are inlined with ToShortDateString, so the query text follows the current
+        ' Dates are inlined as yyyy-MM-dd text, so the query text does not follow the current
         ' culture's date format.
         strQuery = "SELECT id,employee_id,state,municipality,first_quarter,second_quarter,third_quarter,fourth_quarter," & _
                    "whaleout,previous_year_excess_amount,effective_date FROM employee_quarterly_info WHERE effective_date>='" & _
-                   datYearFirstDay.ToShortDateString & _
-                   "' AND effective_date<='" & datQuarterLastDay.ToShortDateString & "'"
+                   datYearFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+                   "' AND effective_date<='" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         dtblQuarterlyInfo = Module_DataTable.QueryDatabaseForTable("dtblQuarterlyIndividualInfo", strQuery)
 
         strQuery = "SELECT id,employee_id,state,total_wage_amount,effective_date FROM employee_quarterly_info_income WHERE effective_date>='" & _
-                      datYearFirstDay.ToShortDateString & _
-                      "' AND effective_date<='" & datQuarterLastDay.ToShortDateString & "' ORDER BY effective_date"
+                      datYearFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+                      "' AND effective_date<='" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY effective_date"
 
         dtblQuarterlyIncome = Module_DataTable.QueryDatabaseForTable("dtblQuarterlyIncome", strQuery)
 
@@ -122,8 +122,8 @@ Module Module_FL
 
         objSecurity = New WELSANOR.MainSecurityManager
 
-        strQuery = "SELECT SUM(paid_hours),employee_id,MAX(pay_period_end_date) FROM employee_payroll_info_hours WHERE pay_period_end_date>='" & datQuarterFirstDay.ToShortDateString & _
-                     "' AND pay_period_end_date<='" & datQuarterLastDay.ToShortDateString & "' GROUP BY employee_id"
+        strQuery = "SELECT SUM(paid_hours),employee_id,MAX(pay_period_end_date) FROM employee_payroll_info_hours WHERE pay_period_end_date>='" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+                     "' AND pay_period_end_date<='" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' GROUP BY employee_id"
 
         Using objConnection As New SqlCeConnection(Utility.g_strConnectionString)
 
