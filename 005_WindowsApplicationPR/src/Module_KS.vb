@@ -35,8 +35,8 @@ Module Module_KS
         ' Only type 1 payments for the given account are totalled, from January 1 through December
         ' 31 of the year, both dates included.
         strSQL = "SELECT * FROM " & g_tblPayments & " " &
-            "WHERE PaymentDate>='" & datBeginYear.ToShortDateString & "' " &
-            "AND PaymentDate<='" & datEndYear.ToShortDateString & "' " &
+            "WHERE PaymentDate>='" & datBeginYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
+            "AND PaymentDate<='" & datEndYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
             "AND AccountNumber=@AccountNumber " &
             "AND PaymentTypeCode=1 " &
             "ORDER BY PaymentDate"
@@ -167,17 +167,17 @@ Module Module_KS
         ' Payrolls from January 1 to the end of the quarter give the year-to-date wages needed for
         ' the wage base cap.
         strSelectEmployers = "SELECT * FROM " & g_tblEmployerPayroll & " " &
-               "WHERE " & g_tblEmployerPayroll & ".PayDatePayroll>='" & datBeginningDate.ToShortDateString & "' " &
+               "WHERE " & g_tblEmployerPayroll & ".PayDatePayroll>='" & datBeginningDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
                "AND " & g_tblEmployerPayroll & ".CountryCode=1 " &
-               "AND " & g_tblEmployerPayroll & ".PayDatePayroll<='" & datQuarterLastDay.ToShortDateString & "' " &
+               "AND " & g_tblEmployerPayroll & ".PayDatePayroll<='" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
                "ORDER BY " & g_tblEmployerPayroll & ".RecordKey"
 
         dt_EmployerPayroll = QueryDatabaseForTable(g_tblEmployerPayroll, strSelectEmployers)
 
         strSelectEmployers = "SELECT " & g_tblEmployeesPayrollTax & ".* FROM " & g_tblEmployeesPayrollTax & " " &
             "INNER JOIN " & g_tblEmployerPayroll & " ON " & g_tblEmployeesPayrollTax & ".PayrollIDLink=" & g_tblEmployerPayroll & ".RecordKey " &
-            "WHERE " & g_tblEmployerPayroll & ".PayDatePayroll>='" & datBeginningDate.ToShortDateString & "' " &
-            "AND " & g_tblEmployerPayroll & ".PayDatePayroll<='" & datQuarterLastDay.ToShortDateString & "' " &
+            "WHERE " & g_tblEmployerPayroll & ".PayDatePayroll>='" & datBeginningDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
+            "AND " & g_tblEmployerPayroll & ".PayDatePayroll<='" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
             "ORDER BY " & g_tblEmployeesPayrollTax & ".EmployerIDLink"
 
         dt_Employee = QueryDatabaseForTable(g_tblEmployeesPayrollTax, strSelectEmployers)
@@ -212,8 +212,8 @@ Module Module_KS
         strSelectEmployers = "SELECT " & g_tblEmployerPayroll & ".*," &
             g_tblEmployeesPayrollTax & ".* FROM " & g_tblEmployerPayroll & " " &
             "LEFT JOIN " & g_tblEmployeesPayrollTax & " ON " & g_tblEmployeesPayrollTax & ".PayrollIDLink=" & g_tblEmployerPayroll & ".RecordKey " &
-            "WHERE " & g_tblEmployerPayroll & ".PayDatePayroll>='" & datQuarterFirstDay.ToShortDateString & "' " &
-            "AND " & g_tblEmployerPayroll & ".PayDatePayroll<='" & datQuarterLastDay.ToShortDateString & "' " &
+            "WHERE " & g_tblEmployerPayroll & ".PayDatePayroll>='" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
+            "AND " & g_tblEmployerPayroll & ".PayDatePayroll<='" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
             "AND " & g_tblEmployerPayroll & ".StatusPayroll=1 " &
             "ORDER BY " & g_tblEmployerPayroll & ".EIN_Number,(DatePart(""d""," & g_tblEmployerPayroll & ".PayDatePayroll)),(DatePart(""m""," & g_tblEmployerPayroll & ".PayDatePayroll))"
 
