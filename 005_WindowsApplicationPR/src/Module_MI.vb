@@ -35,14 +35,14 @@ Module Module_MI
         Dim mysecurity As WELSANOR.MainSecurityManager
         '100720 check for 1028 
         strSQL = "select distinct provider_key from [40_table1028] " &
-            " where drvcol_maxmin_to_date between '" & datQuarterFirstDay.ToShortDateString & "' and '" & datQuarterLastDay.ToShortDateString & "'" &
+            " where drvcol_maxmin_to_date between '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'" &
             " order by provider_key"
         ' BETWEEN includes both the first and the last day of the quarter.
         dt1028 = QueryDatabaseForTable("Retrieve_UIA_1028_Information", strSQL)
 
         '1028A
         strSQL = "select distinct provider_key from [41_table1028A] " &
-            " where workperiodto between '" & datQuarterFirstDay.ToShortDateString & "' and '" & datQuarterLastDay.ToShortDateString & "'" &
+            " where workperiodto between '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'" &
             " order by provider_key"
         dt28A_doctowork = QueryDatabaseForTable("Retrieve_UIA_1028_Information", strSQL)
 
@@ -71,8 +71,8 @@ Module Module_MI
         ' One security manager is reused for every decryption in the loop.
         mysecurity = New WELSANOR.MainSecurityManager
 
-        strSQL = "Select distinct [provider_key] from [40_table1028] where drvcol_maxmin_to_date between '" & datQuarterFirstDay.ToShortDateString & "' and '" &
-            datQuarterLastDay.ToShortDateString & "'"
+        strSQL = "Select distinct [provider_key] from [40_table1028] where drvcol_maxmin_to_date between '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" &
+            datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         Using mycon As New SqlCeConnection(g_strConnectionString)
             Using mycmd As New SqlCeCommand(strSQL, mycon)
 
