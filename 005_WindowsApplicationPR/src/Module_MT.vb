@@ -59,15 +59,15 @@ Module Module_MT
 
 
         strQuery = String.Empty
-        strQuery = "SELECT *, '0' as PrevQtrFactor FROM tblPayroll WHERE (((tblPayroll.StartDate)>= '" + datFirstDateOfYear.ToShortDateString + _
-                   "')  AND ((tblPayroll.UIFactor)= '5') AND  ((tblPayroll.Type)= 'EI') AND (tblPayroll.StartDate <= '" + datQuarterLastDay.ToShortDateString + _
+        strQuery = "SELECT *, '0' as PrevQtrFactor FROM tblPayroll WHERE (((tblPayroll.StartDate)>= '" + datFirstDateOfYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + _
+                   "')  AND ((tblPayroll.UIFactor)= '5') AND  ((tblPayroll.Type)= 'EI') AND (tblPayroll.StartDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + _
                    "') and DateToDelete is null) order by tblPayroll.CompanyName,tblPayroll.FEIN,tblPayroll.StartDate "
 
 
         dtCode = QueryDatabaseForTable(SQL_PAYROLL_SELECTION_TABLE + "tblPayroll", strQuery)
 
-        strQuery = "SELECT *, '0' as PrevQtrFactor FROM tblWages WHERE ((tblWages.PayrollDate >= '" + datFirstDateOfYear.ToShortDateString + _
-                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToShortDateString + "')) order by tblWages.PayrollDate"
+        strQuery = "SELECT *, '0' as PrevQtrFactor FROM tblWages WHERE ((tblWages.PayrollDate >= '" + datFirstDateOfYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + _
+                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "')) order by tblWages.PayrollDate"
 
         dtQtr = QueryDatabaseForTable(SQL_WAGES_SELECTION_TABLE + "tblWages", strQuery)
 
@@ -100,8 +100,8 @@ Module Module_MT
 
         strQuery = "SELECT tblWages.LineNumber, tblWages.StartDate, tblWages.BadgeNumber, tblWages.FEIN, tblWages.CompanyCode, tblWages.PayrollDate, tblWages.PayrollNumber, tblWages.SequenceNumber, tblWages.TaxCode, tblWages.Amount, tblWages.Hours, tblWages.SSA, tblWages.State, tblWages.County, tblWages.City, tblWages.School, tblWages.UIFactor, tblWages.Type, tblWages.EnterDate, tblWages.AddUser, tblWages.AddDate, tblWages.ChangeUser, tblWages.ChangeDate, tblWages.Periodcode, tblWages.PeriodID, tblWages.Exported, tblWages.ExportedWage, tblWages.ExportedDate, tblWages.ExportedRecord  " + _
                    "FROM tblWages " + _
-                   "WHERE ((tblWages.PayrollDate >= '" + datQuarterFirstDay.ToShortDateString + _
-                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToShortDateString + "')) order by tblWages.PayrollDate"
+                   "WHERE ((tblWages.PayrollDate >= '" + datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + _
+                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "')) order by tblWages.PayrollDate"
 
         conn = New SqlCeConnection(g_strConnectionString)
 
