@@ -93,13 +93,13 @@ Module Module_DataBaseMaintenance
         ' Names are looked up per row from this table, which is loaded once before the loop.
         Dim tableEmployeeDetail As DataTable = QueryDatabaseForTable("Employee", strEmployeeSelectCommand)
         '-------------------------------------------------------------------------------
-        strEmployeeSelectCommand = "Select HistoryDate, Year_Mon, Em_No, Other_Pay1, Other_Pay2,TaxReason, change_reason, Retire_date, Title_ID From Pay_Basic Where Pay_Basic.HistoryDate > '" + startDate.ToShortDateString() + "' And Pay_Basic.HistoryDate < '" + endDate.ToShortDateString() + "'"
+        strEmployeeSelectCommand = "Select HistoryDate, Year_Mon, Em_No, Other_Pay1, Other_Pay2,TaxReason, change_reason, Retire_date, Title_ID From Pay_Basic Where Pay_Basic.HistoryDate > '" + startDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' And Pay_Basic.HistoryDate < '" + endDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "'"
         Dim dtPay_Basic As DataTable = QueryDatabaseForTable("Pay_Basic", strEmployeeSelectCommand)
         '-------------------------------------------------------------------------------
 
         Using sqlConnection As New SqlCeConnection(g_strConnectionString)
             ' This runs the Pay_Basic query text built just above. Both date bounds are exclusive
-            ' and are compared as ToShortDateString text, which also follows the current culture.
+            ' and are compared as yyyy-MM-dd text, whatever the current culture.
             Using sqlCommand As New SqlCeCommand(strEmployeeSelectCommand, sqlConnection)
                 Try
                     sqlConnection.Open()
@@ -182,12 +182,12 @@ Module Module_DataBaseMaintenance
         strEmployeeSelectCommand = "Select Em_ID,Em_ChineseName from Employee"
         Dim tableEmployeeDetail As DataTable = QueryDatabaseForTable("Employee", strEmployeeSelectCommand)
         '-------------------------------------------------------------------------------
-        strEmployeeSelectCommand = "Select HistoryDate, change_reason, Emp_No, Deduct1, Deduct2, Retire_date, TaxReason From PayCal_Basic Where HistoryDate > '" + startDate.ToShortDateString() + "' And HistoryDate < '" + endDate.ToShortDateString() + "'"
+        strEmployeeSelectCommand = "Select HistoryDate, change_reason, Emp_No, Deduct1, Deduct2, Retire_date, TaxReason From PayCal_Basic Where HistoryDate > '" + startDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' And HistoryDate < '" + endDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "'"
         Dim dtPay_Basic As DataTable = QueryDatabaseForTable("PayCal_Basic", strEmployeeSelectCommand)
         '-------------------------------------------------------------------------------
         Using sqlConnection As New SqlCeConnection(g_strConnectionString)
             ' This runs the PayCal_Basic query text just built, with exclusive date bounds
-            ' compared as culture-formatted text.
+            ' compared as yyyy-MM-dd text.
             Using sqlCommand As New SqlCeCommand(strEmployeeSelectCommand, sqlConnection)
                 Try
                     sqlConnection.Open()
