@@ -44,16 +44,16 @@ Module Module_VA
         fg1.Rows.Count = 0
 
         strSQL = String.Empty
-        strSQL = "SELECT Trans.* FROM Trans WHERE Trans.EntryDate >= #" _
-           & datQuarterFirstDay.ToShortDateString & "# AND Trans.EntryDate <= #" _
-           & datQuarterLastDay.ToShortDateString & "#"
+        strSQL = "SELECT Trans.* FROM Trans WHERE Trans.EntryDate >= '" _
+           & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND Trans.EntryDate <= '" _
+           & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         ' The quarter's transactions and assets are loaded once, and the loops below filter these
         ' in-memory tables instead of querying per row.
         dtTrans = QueryDatabaseForTable("TransQ21", strSQL)
 
-        strSQL = "SELECT Asset.* FROM Asset WHERE Asset.EntryDate >= #" _
-           & datQuarterFirstDay.ToShortDateString & "# AND Asset.EntryDate <= #" _
-           & datQuarterLastDay.ToShortDateString & "#"
+        strSQL = "SELECT Asset.* FROM Asset WHERE Asset.EntryDate >= '" _
+           & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND Asset.EntryDate <= '" _
+           & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         dtAsset = QueryDatabaseForTable("AssetQ21", strSQL)
 
         strSQL = "SELECT * FROM Account"
@@ -80,9 +80,9 @@ Module Module_VA
         ' Distinct master accounts with a transaction inside the quarter, bounds inclusive, so
         ' each master account gives at most one grid row.
         strSQL = "SELECT distinct(Account.MasterAccount) FROM Trans INNER JOIN Account " _
-           & "ON Trans.Account = Account.AccountNo WHERE Trans.EntryDate >= #" _
-           & datQuarterFirstDay.ToShortDateString & "# AND Trans.EntryDate <= #" _
-           & datQuarterLastDay.ToShortDateString & "#"
+           & "ON Trans.Account = Account.AccountNo WHERE Trans.EntryDate >= '" _
+           & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND Trans.EntryDate <= '" _
+           & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         Using cn As New SqlServerCe.SqlCeConnection(g_strConnectionString)
             Using cmd As New SqlServerCe.SqlCeCommand(strSQL, cn)
