@@ -52,8 +52,8 @@ Module Module_NE
 
         strQuery = "SELECT tblWages.LineNumber, tblWages.StartDate, tblWages.BadgeNumber, tblWages.FEIN, tblWages.CompanyCode, tblWages.PayrollDate, tblWages.PayrollNumber, tblWages.SequenceNumber, tblWages.TaxCode, tblWages.Amount, tblWages.Hours, tblWages.SSA, tblWages.State, tblWages.County, tblWages.City, tblWages.School, tblWages.UIFactor, tblWages.Type, tblWages.EnterDate, tblWages.AddUser, tblWages.AddDate, tblWages.ChangeUser, tblWages.ChangeDate, tblWages.Periodcode, tblWages.PeriodID, tblWages.Exported, tblWages.ExportedWage, tblWages.ExportedDate, tblWages.ExportedRecord " + _
                    "FROM tblWages " + _
-                   "WHERE ((tblWages.PayrollDate >= '" + datQuarterFirstDay.ToShortDateString + _
-                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToShortDateString + "')) order by tblWages.PayrollDate"
+                   "WHERE ((tblWages.PayrollDate >= '" + datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + _
+                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "')) order by tblWages.PayrollDate"
 
         ' Wages are read for the quarter only, since nothing here depends on earlier pay in the
         ' year.
@@ -87,8 +87,8 @@ Module Module_NE
 
         strQuery = "SELECT tblWages.LineNumber, tblWages.StartDate, tblWages.BadgeNumber, tblWages.FEIN, tblWages.CompanyCode, tblWages.PayrollDate, tblWages.PayrollNumber, tblWages.SequenceNumber, tblWages.TaxCode, tblWages.Amount, tblWages.Hours, tblWages.SSA, tblWages.State, tblWages.County, tblWages.City, tblWages.School, tblWages.UIFactor, tblWages.Type, tblWages.EnterDate, tblWages.AddUser, tblWages.AddDate, tblWages.ChangeUser, tblWages.ChangeDate, tblWages.Periodcode, tblWages.PeriodID, tblWages.Exported, tblWages.ExportedWage, tblWages.ExportedDate, tblWages.ExportedRecord " + _
                    "FROM tblWages " + _
-                   "WHERE ((tblWages.PayrollDate >= '" + datQuarterFirstDay.ToShortDateString + _
-                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToShortDateString + "')) order by tblWages.PayrollDate"
+                   "WHERE ((tblWages.PayrollDate >= '" + datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + _
+                   "' AND tblWages.PayrollDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "')) order by tblWages.PayrollDate"
 
         Dim conn As New SqlCeConnection(g_strConnectionString)
 
