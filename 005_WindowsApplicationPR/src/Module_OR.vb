@@ -45,8 +45,8 @@ Partial Module Module_OR
                      "inner join [PR_Descriptions]  " & _
                         "on PR_DeductionInformation.IdDescription =  PR_Descriptions.Id  " & _
                      "where [State] = @State" & _
-                     " and ShiftDate between '" & datFirstDay.ToShortDateString & _
-                     "' and '" & datLastDay.ToShortDateString & _
+                     " and ShiftDate between '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+                     "' and '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
                    "' order by EmployeeID, ShiftDate"
         Else
             strSQL = "SELECT  Main_PayCheckID, EmployeeID, ShiftDate, ShiftReason, Abs(HoursWorked), " & _
@@ -57,8 +57,8 @@ Partial Module Module_OR
                      "inner join [PR_Descriptions]  " & _
                         "on PR_DeductionInformation.IdDescription =  PR_Descriptions.Id  " & _
                      "where [State] = @State" & _
-                     " and ShiftDate between '" & datFirstDay.ToShortDateString & _
-                     "' and '" & datLastDay.ToShortDateString & _
+                     " and ShiftDate between '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+                     "' and '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
                      "' and EmployeeID = " & lngEmployeeID & _
                    " order by EmployeeID, ShiftDate"
         End If
