@@ -45,12 +45,12 @@ Module Module_PayrollRegister
     dtWorkCodeSetup = Module_DataTable.QueryDatabaseForTable("PR_WorkCodeSetup", strSQL)
 
     If lngEmployeeID = 0 Then
-      ' Dates are written into the SQL with ToShortDateString, so the literal follows the current
+      ' Dates are written into the SQL as yyyy-MM-dd, so the literal does not follow the current
       ' culture's short date format.
-      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToShortDateString & "' AND FDate <= '" & datLastDay.ToShortDateString & "'"
+      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
     Else
       ' Only the single-employee query is ordered. The order does not affect the running sum.
-      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToShortDateString & "' AND FDate <= '" & datLastDay.ToShortDateString & "' AND PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " ORDER BY PRCHECKREGISTER.IdEmployee ASC, PRCHECKREGISTER.IdPayType ASC"
+      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " ORDER BY PRCHECKREGISTER.IdEmployee ASC, PRCHECKREGISTER.IdPayType ASC"
     End If
 
     Using db_conn As New SqlCeConnection(Utility.g_strConnectionString)
@@ -139,9 +139,9 @@ Module Module_PayrollRegister
     If lngEmployeeID = 0 Then
       ' The WorkState test sits in the WHERE clause, so rows with no matching PR_Employee record
       ' drop out despite the LEFT JOIN.
-      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.FWC, PR_Employee.Address3, PR_Employee.WorkState FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id LEFT JOIN PR_Employee ON PRCHECKREGISTER.IdEmployee = PR_Employee.Id WHERE WorkState = @WorkState AND PRCHECKREGISTER.IdPayType IS NOT NULL AND PRCHECKREGISTER.FDate >= '" & datFirstDay.ToShortDateString & "' AND PRCHECKREGISTER.FDate <= '" & datLastDay.ToShortDateString & "'"
+      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.FWC, PR_Employee.Address3, PR_Employee.WorkState FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id LEFT JOIN PR_Employee ON PRCHECKREGISTER.IdEmployee = PR_Employee.Id WHERE WorkState = @WorkState AND PRCHECKREGISTER.IdPayType IS NOT NULL AND PRCHECKREGISTER.FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PRCHECKREGISTER.FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
     Else
-      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.FWC, PR_Employee.Address3, PR_Employee.WorkState FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id LEFT JOIN PR_Employee ON PRCHECKREGISTER.IdEmployee = PR_Employee.Id WHERE WorkState = @WorkState AND PRCHECKREGISTER.IdPayType IS NOT NULL AND PRCHECKREGISTER.FDate >= '" & datFirstDay.ToShortDateString & "' AND PRCHECKREGISTER.FDate <= '" & datLastDay.ToShortDateString & "' AND PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " ORDER BY PRCHECKREGISTER.IdEmployee ASC, PRCHECKREGISTER.IdPayType ASC"
+      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.FWC, PR_Employee.Address3, PR_Employee.WorkState FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id LEFT JOIN PR_Employee ON PRCHECKREGISTER.IdEmployee = PR_Employee.Id WHERE WorkState = @WorkState AND PRCHECKREGISTER.IdPayType IS NOT NULL AND PRCHECKREGISTER.FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PRCHECKREGISTER.FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " ORDER BY PRCHECKREGISTER.IdEmployee ASC, PRCHECKREGISTER.IdPayType ASC"
     End If
 
     Using db_conn As New SqlCeConnection(Utility.g_strConnectionString)
@@ -213,7 +213,7 @@ Module Module_PayrollRegister
     strSQL = "SELECT * FROM PR_WorkCodeRate_WA" & datFirstDay.ToShortDateString & "" & datLastDay.ToShortDateString & ""
     dtWorkCodeRate_WA = Module_DataTable.QueryDatabaseForTable("PR_WorkCodeRate_WA", strSQL)
 
-    strSQL = "SELECT * FROM PR_Period WHERE DatePeriodEnd >= '" & datFirstDay.ToShortDateString & "' AND DatePeriodEnd <= '" & datLastDay.ToShortDateString & "'"
+    strSQL = "SELECT * FROM PR_Period WHERE DatePeriodEnd >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND DatePeriodEnd <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
     dtPeriod = Module_DataTable.QueryDatabaseForTable("PR_Period", strSQL)
 
     If lngEmployeeID = 0 Then
@@ -362,7 +362,7 @@ Module Module_PayrollRegister
     dtPreTaxDeduction = Module_DataTable.QueryDatabaseForTable("PR_PreTaxDeduction", strSQL)
 
     ' Periods are ordered newest first.
-    strSQL = "SELECT PR_Period.Id, PR_Period.DateBegin, PR_Period.DatePeriodEnd, PR_Period.FiscalPeriods, PR_Period_WA.QuarterCounted, PR_Period_WA.YearCounted FROM PR_Period LEFT JOIN PR_Period_WA ON PR_Period.Id = PR_Period_WA.IdPeriod WHERE PR_Period.DatePeriodEnd >= '" & dtFirstDay.ToShortDateString & "' AND PR_Period.DatePeriodEnd <= '" & datLastDay.ToShortDateString & "' ORDER BY DatePeriodEnd DESC"
+    strSQL = "SELECT PR_Period.Id, PR_Period.DateBegin, PR_Period.DatePeriodEnd, PR_Period.FiscalPeriods, PR_Period_WA.QuarterCounted, PR_Period_WA.YearCounted FROM PR_Period LEFT JOIN PR_Period_WA ON PR_Period.Id = PR_Period_WA.IdPeriod WHERE PR_Period.DatePeriodEnd >= '" & dtFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PR_Period.DatePeriodEnd <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY DatePeriodEnd DESC"
     dtEmployeeWCReserve = Module_DataTable.QueryDatabaseForTable("PR_Period", strSQL)
 
     strSQL = "SELECT * FROM PR_WorkCodeRate_NV" & dtFirstDay.ToShortDateString & "" & datLastDay.ToShortDateString & ""
@@ -375,7 +375,7 @@ Module Module_PayrollRegister
     End If
     dtWorkCodeSetup = Module_DataTable.QueryDatabaseForTable("PR_WorkCodeSetup", strSQL)
 
-    strSQL = "SELECT PRCHECKREGISTER.IdPeriod, PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross, PR_PayType.IdDescription FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToShortDateString & "' AND FDate <= '" & datLastDay.ToShortDateString & "'"
+    strSQL = "SELECT PRCHECKREGISTER.IdPeriod, PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross, PR_PayType.IdDescription FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
     Using db_conn As New SqlCeConnection(Utility.g_strConnectionString)
       Using db_comm As New SqlCeCommand(strSQL, db_conn)
@@ -830,9 +830,9 @@ Module Module_PayrollRegister
 
     If lngEmployeeID = 0 Then
       ' Check rows are ordered by Address3.
-      strSQL = "SELECT PR_Employee.Address3, PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PRCHECKREGISTER.IdTax1, PRCHECKREGISTER.IdTax2 FROM PR_Employee INNER JOIN PRCHECKREGISTER ON PR_Employee.Id = PRCHECKREGISTER.IdEmployee WHERE FDate >= '" & datDate1.ToShortDateString & "' AND FDate <= '" & datDate2.ToShortDateString & "' ORDER BY PR_Employee.Address3 ASC"
+      strSQL = "SELECT PR_Employee.Address3, PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PRCHECKREGISTER.IdTax1, PRCHECKREGISTER.IdTax2 FROM PR_Employee INNER JOIN PRCHECKREGISTER ON PR_Employee.Id = PRCHECKREGISTER.IdEmployee WHERE FDate >= '" & datDate1.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datDate2.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY PR_Employee.Address3 ASC"
     Else
-      strSQL = "SELECT PR_Employee.Address3, PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PRCHECKREGISTER.IdTax1, PRCHECKREGISTER.IdTax2 FROM PR_Employee INNER JOIN PRCHECKREGISTER ON PR_Employee.Id = PRCHECKREGISTER.IdEmployee WHERE PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " AND FDate >= '" & datDate1.ToShortDateString & "' AND FDate <= '" & datDate2.ToShortDateString & "' ORDER BY PR_Employee.Address3 ASC"
+      strSQL = "SELECT PR_Employee.Address3, PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PRCHECKREGISTER.IdTax1, PRCHECKREGISTER.IdTax2 FROM PR_Employee INNER JOIN PRCHECKREGISTER ON PR_Employee.Id = PRCHECKREGISTER.IdEmployee WHERE PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " AND FDate >= '" & datDate1.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datDate2.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY PR_Employee.Address3 ASC"
     End If
     dtLocality3 = Module_DataTable.QueryDatabaseForTable("PRCHECKREGISTER", strSQL)
 
