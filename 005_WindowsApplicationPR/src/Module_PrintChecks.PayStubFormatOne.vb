@@ -84,29 +84,29 @@ Partial Module Module_PrintChecks
             strSQL = "SELECT * FROM Checks"
             Dim dtChecks As DataTable = QueryDatabaseForTable("Checks", strSQL)
 
-            ' The date literals use the current culture's short date format, so the database must
-            ' read dates in that same format. Pay, deductions, piecework, frequency, vacation and
+            ' The date literals are written as yyyy-MM-dd, so the database reads them the same way
+            ' whatever the current culture. Pay, deductions, piecework, frequency, vacation and
             ' sick rows run from January 1 through datLastDay, while employees are limited to
             ' datFirstDay through datLastDay.
-            strSQL = "SELECT * FROM Pay WHERE Pay.PAY_CheckDate BETWEEN '" & datLastYear.ToShortDateString & "' And '" & datLastDay.ToShortDateString & "'"
+            strSQL = "SELECT * FROM Pay WHERE Pay.PAY_CheckDate BETWEEN '" & datLastYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim dtPay As DataTable = QueryDatabaseForTable("Pay", strSQL)
 
-            strSQL = "SELECT * FROM Deductions WHERE Deductions.DED_CheckDate BETWEEN '" & datLastYear.ToShortDateString & "' And '" & datLastDay.ToShortDateString & "'"
+            strSQL = "SELECT * FROM Deductions WHERE Deductions.DED_CheckDate BETWEEN '" & datLastYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim dtDeduction As DataTable = QueryDatabaseForTable("Deductions", strSQL)
 
-            strSQL = "SELECT * FROM Employees WHERE Employees.E_LatestCheckDate BETWEEN '" & datFirstDay.ToShortDateString & "' And '" & datLastDay.ToShortDateString & "'"
+            strSQL = "SELECT * FROM Employees WHERE Employees.E_LatestCheckDate BETWEEN '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim dtEmployees As DataTable = QueryDatabaseForTable("Employees", strSQL)
 
-            strSQL = "SELECT * FROM Piecework_Grid WHERE Piecework_Grid.PG_CheckDate BETWEEN '" & datLastYear.ToShortDateString & "' And '" & datLastDay.ToShortDateString & "'"
+            strSQL = "SELECT * FROM Piecework_Grid WHERE Piecework_Grid.PG_CheckDate BETWEEN '" & datLastYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim dtPiecework_Grid As DataTable = QueryDatabaseForTable("Piecework_Grid", strSQL)
 
-            strSQL = "SELECT * FROM Freq_Pay_Deds WHERE Freq_Pay_Deds.FPD_CheckDate BETWEEN '" & datLastYear.ToShortDateString & "' And '" & datLastDay.ToShortDateString & "'"
+            strSQL = "SELECT * FROM Freq_Pay_Deds WHERE Freq_Pay_Deds.FPD_CheckDate BETWEEN '" & datLastYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim dtFrPayDedType As DataTable = QueryDatabaseForTable("Freq_Pay_Deds", strSQL)
 
-            strSQL = "SELECT * FROM Vacations WHERE Vacations.VAC_CheckDate BETWEEN '" & datLastYear.ToShortDateString & "' And '" & datLastDay.ToShortDateString & "'"
+            strSQL = "SELECT * FROM Vacations WHERE Vacations.VAC_CheckDate BETWEEN '" & datLastYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim dtVacation As DataTable = QueryDatabaseForTable("Vacations", strSQL)
 
-            strSQL = "SELECT * FROM Sick WHERE Sick.SCK_CheckDate BETWEEN '" & datLastYear.ToShortDateString & "' And '" & datLastDay.ToShortDateString & "'"
+            strSQL = "SELECT * FROM Sick WHERE Sick.SCK_CheckDate BETWEEN '" & datLastYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim dtSick As DataTable = QueryDatabaseForTable("Sick", strSQL)
 
             strSQL = "SELECT * FROM Pay_Rates"
