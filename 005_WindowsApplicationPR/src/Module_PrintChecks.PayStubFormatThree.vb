@@ -123,41 +123,41 @@ Partial Module Module_PrintChecks
             rsEmployeeControlTable = QueryDatabaseForTable("ZZZZ_PayStub_EmployeeControlTable", strQuery)
 
             strQuery = "SELECT * FROM tblTimeCardPayInfo" & _
-                " WHERE ProcessPayDate >= '" & datHireDate.ToShortDateString & "' AND ProcessPayDate <= '" & _
-                datLastDay.ToShortDateString & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
+                " WHERE ProcessPayDate >= '" & datHireDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND ProcessPayDate <= '" & _
+                datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
             rsPayInfo = QueryDatabaseForTable("ZZZZ_PayStub_PayInfo", strQuery)
 
             strQuery = "SELECT * FROM tblTimeCardDedInfo" & _
-                " WHERE ProcessPayDate >= '" & datHireDate.ToShortDateString & "' AND ProcessPayDate <= '" & _
-                datLastDay.ToShortDateString & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
+                " WHERE ProcessPayDate >= '" & datHireDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND ProcessPayDate <= '" & _
+                datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
             rsDedInfo = QueryDatabaseForTable("ZZZZ_PayStub_DeductionInfo", strQuery)
 
             ' Only employees whose PayEndDate falls in the period and whose HourlySalariedBoth is
             ' not 'H' are loaded. Grid rows for anyone else print nothing.
             strQuery = "SELECT * FROM tblEmployeeMaster" & _
-                " WHERE HourlySalariedBoth <> 'H' AND PayEndDate >= '" & datFirstDay.ToShortDateString & "' AND PayEndDate <= '" & _
-                datLastDay.ToShortDateString & "' ORDER BY fldEmployeeNumber"
+                " WHERE HourlySalariedBoth <> 'H' AND PayEndDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PayEndDate <= '" & _
+                datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY fldEmployeeNumber"
             rsEmployeeRecordset = QueryDatabaseForTable("ZZZZ_PayStub_EmployeeMaster", strQuery)
 
             strQuery = "SELECT * FROM tblPayroll" & _
-                " WHERE ProcessPayDate >= '" & datHireDate.ToShortDateString & "' AND ProcessPayDate <= '" & _
-                datLastDay.ToShortDateString & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
+                " WHERE ProcessPayDate >= '" & datHireDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND ProcessPayDate <= '" & _
+                datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
             rsPayHistoryInfo = QueryDatabaseForTable("ZZZZ_PayStub_PayHistory", strQuery)
 
             strQuery = "SELECT * FROM tblDeductions" & _
-                " WHERE ProcessPayDate >= '" & datHireDate.ToShortDateString & "' AND ProcessPayDate <= '" & _
-                datLastDay.ToShortDateString & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
+                " WHERE ProcessPayDate >= '" & datHireDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND ProcessPayDate <= '" & _
+                datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY fldEmployeeNumber, ProcessPayDate"
             rsDedHistoryInfo = QueryDatabaseForTable("ZZZZ_PayStub_DeductionHistory", strQuery)
 
             'PTO CALC
             strQuery = "SELECT * FROM tblTimeCardTotal" & _
-                " WHERE ProcessPayDate >= '" & datHireDate.ToShortDateString & "' AND ProcessPayDate <= '" & _
-                datLastDay.ToShortDateString & "'"
+                " WHERE ProcessPayDate >= '" & datHireDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND ProcessPayDate <= '" & _
+                datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             rsPTOTable = QueryDatabaseForTable("ZZZZ_PayStub_TimeCardTotal", strQuery)
 
             strQuery = "SELECT * FROM tblTimeCardHoliday" & _
-            " WHERE ProcessPayDate >= '" & datHireDate.ToShortDateString & "' AND ProcessPayDate <= '" & _
-            datLastDay.ToShortDateString & "' ORDER BY fldEmployeeNumber, CheckDate, HolidayDate"
+            " WHERE ProcessPayDate >= '" & datHireDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND ProcessPayDate <= '" & _
+            datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY fldEmployeeNumber, CheckDate, HolidayDate"
             rsPaidHolidaysTable = QueryDatabaseForTable("ZZZZ_PayStub_TimeCardHoliday", strQuery)
 
             'VACATION AND SICK TIME
