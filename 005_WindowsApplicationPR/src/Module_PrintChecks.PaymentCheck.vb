@@ -115,48 +115,48 @@ Partial Module Module_PrintChecks
             Dim dtTimeCard As DataTable = QueryDatabaseForTable("TimeCard", strSQL)
 
             ' The rows come back newest date first.
-            strSQL = "SELECT * FROM DeductionBalance WHERE DeductionBalance.Date >= #" & _
-            datCalendar.ToShortDateString & _
-            "# AND DeductionBalance.Date <= #" & _
-            datLastDay.ToShortDateString & _
-            "# ORDER BY DeductionBalance.Date DESC"
+            strSQL = "SELECT * FROM DeductionBalance WHERE DeductionBalance.Date >= '" & _
+            datCalendar.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' AND DeductionBalance.Date <= '" & _
+            datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' ORDER BY DeductionBalance.Date DESC"
             Dim dtDeductionBalance As DataTable = QueryDatabaseForTable("DeductionBalance", strSQL)
 
             ' Only the payroll rows are limited to the pay period itself; the other detail and
             ' balance queries start at datCalendar.
-            strSQL = "SELECT * FROM EmployeePayroll WHERE Date >= #" & _
-            datFirstDay.ToShortDateString & _
-            "# AND Date <= #" & _
-            datLastDay.ToShortDateString & _
-            "#"
+            strSQL = "SELECT * FROM EmployeePayroll WHERE Date >= '" & _
+            datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' AND Date <= '" & _
+            datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "'"
             Dim dtEmployeePayroll As DataTable = QueryDatabaseForTable("EmployeePayroll", strSQL)
 
-            strSQL = "SELECT * FROM EarningBalance WHERE EarningBalance.Date >= #" & _
-            datCalendar.ToShortDateString & _
-            "# AND EarningBalance.Date <= #" & _
-            datLastDay.ToShortDateString & _
-            "# ORDER BY EarningBalance.Date DESC"
+            strSQL = "SELECT * FROM EarningBalance WHERE EarningBalance.Date >= '" & _
+            datCalendar.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' AND EarningBalance.Date <= '" & _
+            datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' ORDER BY EarningBalance.Date DESC"
             Dim dtEarningBalance As DataTable = QueryDatabaseForTable("EarningBalance", strSQL)
 
-            strSQL = "SELECT * FROM DeductionDetail WHERE Date >= #" & _
-            datCalendar.ToShortDateString & _
-            "# AND Date <= #" & _
-            datLastDay.ToShortDateString & _
-            "#"
+            strSQL = "SELECT * FROM DeductionDetail WHERE Date >= '" & _
+            datCalendar.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' AND Date <= '" & _
+            datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "'"
             Dim dtDeductionDetail As DataTable = QueryDatabaseForTable("DeductionDetail", strSQL)
 
-            strSQL = "SELECT * FROM EarningDetail WHERE Date >= #" & _
-            datCalendar.ToShortDateString & _
-            "# AND Date <= #" & _
-            datLastDay.ToShortDateString & _
-            "#"
+            strSQL = "SELECT * FROM EarningDetail WHERE Date >= '" & _
+            datCalendar.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' AND Date <= '" & _
+            datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "'"
             Dim dtEarningDetail As DataTable = QueryDatabaseForTable("EarningDetail", strSQL)
 
-            strSQL = "SELECT * FROM EarningBalanceYTD WHERE Date >= #" & _
-            datCalendar.ToShortDateString & _
-            "# AND Date <= #" & _
-            datLastDay.ToShortDateString & _
-            "#"
+            strSQL = "SELECT * FROM EarningBalanceYTD WHERE Date >= '" & _
+            datCalendar.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "' AND Date <= '" & _
+            datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & _
+            "'"
             Dim dtEarningBalanceYTD As DataTable = QueryDatabaseForTable("EarningBalanceYTD", strSQL)
 
             strSQL = "SELECT Number, Code, Description FROM CodeDeduction " & _
