@@ -251,8 +251,8 @@ Partial Module Module_PrintChecks
                 dtDeductionsYTD = Module_DataTable.QueryDatabaseForTable("", strSql1)
 
                 ' The check date range is inclusive at both ends.
-                strSql1 = "SELECT * FROM PayrollProcessing WHERE (CheckTransactionDate >= '" & datFirstDay.ToShortDateString & "') AND " & _
-                          "(CheckTransactionDate <= '" & datLastDay.ToShortDateString & "') AND (EmployeeID = " & intEmployeeIDNumber & ")"
+                strSql1 = "SELECT * FROM PayrollProcessing WHERE (CheckTransactionDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') AND " & _
+                          "(CheckTransactionDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') AND (EmployeeID = " & intEmployeeIDNumber & ")"
                 dtPayroll = Module_DataTable.QueryDatabaseForTable("rc4", strSql1)
 
                 strSql1 = "" & dtStartPeriod.ToShortDateString & "" & datLastDay.ToShortDateString & "" & intEmployeeIDNumber & ""
@@ -276,8 +276,8 @@ Partial Module Module_PrintChecks
                 strSql1 = "" & dtStartPeriod.ToShortDateString & "" & datLastDay.ToShortDateString & ""
                 dtDeductionsYTD = Module_DataTable.QueryDatabaseForTable("", strSql1)
 
-                strSql1 = "SELECT * FROM PayrollProcessing WHERE (CheckTransactionDate >= '" & datFirstDay.ToShortDateString & "') AND " & _
-                          "(CheckTransactionDate <= '" & datLastDay.ToShortDateString & "')"
+                strSql1 = "SELECT * FROM PayrollProcessing WHERE (CheckTransactionDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') AND " & _
+                          "(CheckTransactionDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "')"
                 dtPayroll = Module_DataTable.QueryDatabaseForTable("rc4", strSql1)
 
                 strSql1 = "" & dtStartPeriod.ToShortDateString & "" & datLastDay.ToShortDateString & ""
