@@ -167,44 +167,44 @@ Partial Module Module_PrintChecks
             strFilter = "tblPaystubBenefit_CheckNumber ='z'"
             Dim linkBnft As DataTable = QueryDatabaseForTable("tblPaystubBenefit_CheckNumber", strFilter)
 
-            ' Dates enter the SQL text as short-date strings in the client culture. The database
-            ' must read them in that same format, or the ranges shift or fail.
+            ' Dates enter the SQL text as yyyy-MM-dd strings, whatever the client culture, so the
+            ' database reads them the same way and the ranges do not shift or fail.
             strFilter = _
             "SELECT * FROM dbo.tblPaystub_Container_Classification " & _
-            "WHERE tblPaystubGrouping_CheckNumber = 'zz' AND tblPaystub_Container_Classification_Date Between '" & datYear.ToShortDateString() & "' And '" & datLastDay.ToShortDateString() & "'"
+            "WHERE tblPaystubGrouping_CheckNumber = 'zz' AND tblPaystub_Container_Classification_Date Between '" & datYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim tblPaystub_Container_Classification As DataTable = QueryDatabaseForTable("tblPaystub_Container_Classification", strFilter)
 
             strFilter = _
             "SELECT * FROM dbo.tblPayStubHours_CheckNumber " & _
-            "WHERE tblPaystubHours_Date Between '" & datYear.ToShortDateString() & "' And '" & datLastDay.ToShortDateString() & "'"
+            "WHERE tblPaystubHours_Date Between '" & datYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim tblPayStubHours_CheckNumber As DataTable = QueryDatabaseForTable("tblPayStubHours_CheckNumber", strFilter)
 
             ' Unlike the other detail queries, earnings are limited to the pay period itself
             ' (first to last day), not year to date.
             strFilter = _
             "SELECT * FROM dbo.tblPaystubEarns_CheckNumber " & _
-            "WHERE tblPaystubEarns_Date Between '" & datFirstDay.ToShortDateString() & "' And '" & datLastDay.ToShortDateString() & "' " & _
+            "WHERE tblPaystubEarns_Date Between '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " & _
             "AND tblPaystubEarns_DetailDifferentiationID <> 888 "
             Dim tblPaystubEarns_CheckNumber As DataTable = QueryDatabaseForTable("tblPaystubEarns_CheckNumber", strFilter)
 
             strFilter = _
             "SELECT * FROM dbo.tblPaystubEarnsTotalArrear_CheckNumber " & _
-            "WHERE tblPaystubEarnsTotalArrear_Date Between '" & datYear.ToShortDateString() & "' And '" & datLastDay.ToShortDateString() & "'"
+            "WHERE tblPaystubEarnsTotalArrear_Date Between '" & datYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim tblPaystubEarnsTotalArrear_CheckNumber As DataTable = QueryDatabaseForTable("tblPaystubEarnsTotalArrear_CheckNumber", strFilter)
 
             strFilter = _
             "SELECT * FROM dbo.tblPaystubBenefit_CheckNumber " & _
-            "WHERE tblPaystubBenefit_Date Between '" & datYear.ToShortDateString() & "' And '" & datLastDay.ToShortDateString() & "'"
+            "WHERE tblPaystubBenefit_Date Between '" & datYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim tblPaystubBenefit_CheckNumber As DataTable = QueryDatabaseForTable("tblPaystubBenefit_CheckNumber", strFilter)
 
             strFilter = _
             "SELECT * FROM dbo.tblPaystubDeductions_CheckNumber " & _
-            "WHERE tblPaystubDeductions_Date Between '" & datYear.ToShortDateString() & "' And '" & datLastDay.ToShortDateString() & "'"
+            "WHERE tblPaystubDeductions_Date Between '" & datYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim tblPaystubDeductions_CheckNumber As DataTable = QueryDatabaseForTable("tblPaystubDeductions_CheckNumber", strFilter)
 
             strFilter = _
             "SELECT * FROM dbo.tblPaystubDeductionsTotalArrear_CheckNumber " & _
-            "WHERE tblPaystubDeductionsTotalArrear_Date Between '" & datYear.ToShortDateString() & "' And '" & datLastDay.ToShortDateString() & "'"
+            "WHERE tblPaystubDeductionsTotalArrear_Date Between '" & datYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' And '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Dim tblPaystubDeductionsTotalArrear_CheckNumber As DataTable = QueryDatabaseForTable("tblPaystubDeductionsTotalArrear_CheckNumber", strFilter)
 
             strFilter = "tblPaystubSupplyPay_CheckNumber ='z'"
