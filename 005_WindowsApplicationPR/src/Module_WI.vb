@@ -13,13 +13,13 @@ Module Module_WI
 		fg1.Rows.Count = 0
 		Dim strSQL As String = String.Empty
 		strSQL = "Select * From DLQY_Contributions " & _
-						 "Where EncounterDate >= '" & datQuarterFirstDay.ToShortDateString & "' " & _
-						 "And EncounterDate <= '" & datQuarterLastDay.ToShortDateString & "' " & _
+						 "Where EncounterDate >= '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " & _
+						 "And EncounterDate <= '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " & _
 						 "Order By RecipientID, EncounterDate, userOrder"
 		Dim dtContributions As DataTable = QueryDatabaseForTable("DLQY_Contributions", strSQL)
 		strSQL = "Select * From DLQY_Grants " & _
-						 "Where EncounterDate >= '" & datQuarterFirstDay.ToShortDateString & "' " & _
-						 "And EncounterDate <= '" & datQuarterLastDay.ToShortDateString & "' " & _
+						 "Where EncounterDate >= '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " & _
+						 "And EncounterDate <= '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " & _
 						 "Order By RecipientID, EncounterDate, ResolutionNumber"
 		Dim dtGrants As DataTable = QueryDatabaseForTable("DLQY_Grants", strSQL)
 		strSQL = "Select ReferenceID, SourceDefinitionID from DL_ListLineItems Order By ReferenceID, SourceDefinitionID"
@@ -45,8 +45,8 @@ Module Module_WI
 		Dim objMainSecurityManager As New WELSANOR.MainSecurityManager
 
 		strSQL = "SELECT * FROM ISBS_RecipientsTransferred " & _
-						 "WHERE TransactonDateTime >= '" & datQuarterFirstDay.ToShortDateString & "' " & _
-						 "AND TransactonDateTime <= '" & datQuarterLastDay.ToShortDateString & "' " & _
+						 "WHERE TransactonDateTime >= '" & datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " & _
+						 "AND TransactonDateTime <= '" & datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " & _
 						 "ORDER By ISBS_ID"
 		Using dbConnection As New SqlCeConnection(g_strConnectionString)
 			Using dbCommand As New SqlCeCommand(strSQL, dbConnection)
