@@ -77,13 +77,13 @@ Partial Module Module_Calculation
 
             ' Rows are read later by column position (Item(3), Item(13) and so on), so changing
             ' this column list changes what those positions refer to. The date window uses the
-            ' vacation start date for every leave type. ToShortDateString follows the current
-            ' culture, so the text must be in a form the database parses.
+            ' vacation start date for every leave type. The dates are written as yyyy-MM-dd, so
+            ' the text is in a form the database parses whatever the current culture.
             strSQLQuery = "SELECT EmployeeID, PayPeriod, LeaveType, HoursPerLeaveDay, Vacation, Vacation2, Over100pct, DollarTotal, " & _
                             " EarnType, IsTaxable, PayPeriod2, HoursUsedPerLeaveDay, SeqNo, TC_Group, Comment, DateUsed, " & _
                             " (Select Created from PR_TimeCardGroups a Where a.ID=PR_TimeCardFromPayroll.GroupID) as DateCreated, GroupID  " & _
                             "From PR_TimeCardFromPayroll " & _
-                            "Where DateUsed>= '" & datStartDateOfVacYear.ToShortDateString & " 00:00' And DateUsed<= '" & datAsOfDate.ToShortDateString & " 23:59' " & _
+                            "Where DateUsed>= '" & datStartDateOfVacYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 00:00' And DateUsed<= '" & datAsOfDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 23:59' " & _
                                 " And EmployeeID = '" & strSafeEmployeeID & "' And Status In (1,2,4) " & _
                             " Order By EmployeeID, LeaveType, SeqNo"
 
@@ -118,7 +118,7 @@ Partial Module Module_Calculation
             ' 0, while the accrual setup steps below still run.
             strSQLQuery = "Select t.GroupID, Max(g.Created) as DateCreated, Sum(t.DollarTotal) as TotalAllowSick_1 " & _
                         "From PR_TimeCardFromPayroll t Left Join PR_TimeCardGroups g On g.ID = t.GroupID " & _
-                        "Where t.DateUsed>= '" & datStartDateOfVacYear.ToShortDateString & " 0:00' And t.DateUsed<= '" & datAsOfDate.ToShortDateString & " 23:59' And t.EmployeeID = '" & strSafeEmployeeID & "' And t.Status In (1,2,4) And t.EarnType = '6a' And t.DollarTotal <> 0 " & _
+                        "Where t.DateUsed>= '" & datStartDateOfVacYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 0:00' And t.DateUsed<= '" & datAsOfDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 23:59' And t.EmployeeID = '" & strSafeEmployeeID & "' And t.Status In (1,2,4) And t.EarnType = '6a' And t.DollarTotal <> 0 " & _
                         " Group By t.EmployeeID, t.GroupID"
 
             Using connection As New SqlCeConnection(g_strConnectionString)
