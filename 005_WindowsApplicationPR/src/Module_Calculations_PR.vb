@@ -115,8 +115,8 @@ Partial Module Module_Calculation
                         ",[SickLeaveAccruedUntil] " &
                         ",[VacationAccruedUntil] " &
                 "FROM[dbo].[PR_Vacation] " &
-                "WHERE [AsOfDate] >= '" & datFirstDayOfYear.ToShortDateString &
-                "' AND [AsOfDate] <= '" & datAsOfDate.ToShortDateString &
+                "WHERE [AsOfDate] >= '" & datFirstDayOfYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) &
+                "' AND [AsOfDate] <= '" & datAsOfDate.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) &
                 "' AND [EmpID] = @EmpID " &
                 "Order by AsOfDate asc"
 
