@@ -43,13 +43,13 @@ Partial Module Module_Calculation
 
 
         ' Year-to-date paychecks are loaded once and filtered in memory for each employee.
-        strSQL = "Select * From PR_PayChecks Where CheckDay >= '" + datFirstDayOfYear.ToShortDateString() _
-                    + "' And CheckDay <= '" + CStr(datLastDay) + "' Order by EmployeeName, CheckDay"
+        strSQL = "Select * From PR_PayChecks Where CheckDay >= '" + datFirstDayOfYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) _
+                    + "' And CheckDay <= '" + datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' Order by EmployeeName, CheckDay"
 
         dt_PayChecks = QueryDatabaseForTable("PR_PayChecks", strSQL)
 
-        strSQL = "Select * From PR_PayChecks_Detail Where CheckDay >= '" + datFirstDayOfYear.ToShortDateString() _
-                    + "' And CheckDay <= '" + CStr(datLastDay) + "' Order by EmployeeName, CheckDay"
+        strSQL = "Select * From PR_PayChecks_Detail Where CheckDay >= '" + datFirstDayOfYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) _
+                    + "' And CheckDay <= '" + datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' Order by EmployeeName, CheckDay"
         dt_YmPayChecksDetail = QueryDatabaseForTable("QueryPccsd", strSQL)
 
         ' TypeCheck 0 entries serve details with IsVoid set, and TypeCheck 1 entries serve the
@@ -82,8 +82,8 @@ Partial Module Module_Calculation
 
         ' Only employees with a paycheck dated on or after datFirstDay drive the loop, and there
         ' is one reader row per such employee.
-        strSQL = "Select Distinct EmployeeId, EmployeeName  From PR_PayChecks Where CheckDay >= '" + datFirstDay.ToShortDateString() _
-                       + "' And CheckDay <= '" + CStr(datLastDay) + "' Order By EmployeeName "
+        strSQL = "Select Distinct EmployeeId, EmployeeName  From PR_PayChecks Where CheckDay >= '" + datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) _
+                       + "' And CheckDay <= '" + datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' Order By EmployeeName "
 
         Using sqlConnection As New SqlCeConnection(g_strConnectionString)
             Using sqlCmd As New SqlCeCommand(strSQL, sqlConnection)
