@@ -172,8 +172,8 @@ Partial Module Module_Calculation
         strSQL_Months = "SELECT * " &
                "FROM [PR_Batch] " &
                "WHERE  [PR_Batch].BatchStatus >= 2 " &
-                       "AND [PR_Batch].PayDate BETWEEN '" & datFirstDay.ToShortDateString & "' " &
-                       "AND '" & datLastDay & "' " &
+                       "AND [PR_Batch].PayDate BETWEEN '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
+                       "AND '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' " &
                " ORDER BY [PR_Batch].PayDate DESC, [PR_Batch].BatchNum DESC"
 
         Dim SQLconnection As New SqlCeConnection(g_strConnectionString)
