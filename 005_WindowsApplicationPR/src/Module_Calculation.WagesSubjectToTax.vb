@@ -199,14 +199,14 @@ Partial Module Module_Calculation
         ' Both branches build the same query, so blnPosting does not change which periods are
         ' selected.
         If blnPosting Then
-            strWorkOn = "SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToShortDateString() & "' AND '" & datLastDay & "' ORDER BY PayDate DESC"
+            strWorkOn = "SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY PayDate DESC"
         Else
-            strWorkOn = "SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToShortDateString() & "' AND '" & datLastDay & "' ORDER BY PayDate DESC"
+            strWorkOn = "SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY PayDate DESC"
         End If
 
         datPayrollPeriodDetail = QueryDatabaseForTable(tableName:="PayrollPeriods", queryCommand:=strWorkOn)
 
-        strWorkOn = "SELECT PayrollPeriodsDetail.* FROM PayrollPeriodsDetail WHERE PayrollPeriodsDetail.PayRollPeriodID IN (SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToShortDateString() & "' AND '" & datLastDay & "')"
+        strWorkOn = "SELECT PayrollPeriodsDetail.* FROM PayrollPeriodsDetail WHERE PayrollPeriodsDetail.PayRollPeriodID IN (SELECT ID FROM PayrollPeriods WHERE PayDate BETWEEN '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "')"
 
         datEmployeeDetail = QueryDatabaseForTable(tableName:="PayrollPeriodsDetail", queryCommand:=strWorkOn)
 
@@ -239,7 +239,7 @@ Partial Module Module_Calculation
 
         datPayrollPeriod = QueryDatabaseForTable(tableName:="PayrollPeriods", queryCommand:=strWorkOn & strSQL)
 
-        strSQL = "SELECT tblChecks.*, PayrollPeriods.* FROM tblChecks INNER JOIN PayrollPeriods ON tblChecks.PayrollPeriodID=PayrollPeriods.ID WHERE PayrollPeriods.PayDate BETWEEN '" & datFirstDay.ToShortDateString() & "' AND '" & datLastDay & "'"
+        strSQL = "SELECT tblChecks.*, PayrollPeriods.* FROM tblChecks INNER JOIN PayrollPeriods ON tblChecks.PayrollPeriodID=PayrollPeriods.ID WHERE PayrollPeriods.PayDate BETWEEN '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         Using conn As New SqlCeConnection(g_strConnectionString)
             Using comm As New SqlCeCommand(strSQL, conn)
