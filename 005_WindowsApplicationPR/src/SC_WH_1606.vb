@@ -26,8 +26,8 @@ Class SC_WH_1606
         Dim arrCompany As Hashtable
         Dim dStateTaxWithheld As Single
         Dim dTaxesDepositPaid As Single
-        Dim dStateTaxWithheldBefore As Single
-        Dim dTaxesDepositPaidBefore As Single
+        Dim dStateTaxWithheldBefore As Decimal
+        Dim dTaxesDepositPaidBefore As Decimal
         Dim dTotalWithholding As Single
         Dim KKKK As String
 
