@@ -100,7 +100,7 @@ Partial Class OR_OQ
         Dim sngSUITaxesRate As Single
         Dim sngSpecialPayrollTaxRate As Single
         Dim sngWBFEmployerRate, sngWBFEmployeeRate As Single
-        Dim dblTotalSubjectWagesSUIPaid, dblSubjectWagesForSUI As Single
+        Dim dblTotalSubjectWagesSUIPaid, dblSubjectWagesForSUI As Decimal
         Dim dblSUIPaid As Decimal
         Dim sngMaximumSUIContributionRate As Single
 
