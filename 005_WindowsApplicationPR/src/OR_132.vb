@@ -43,7 +43,7 @@ Partial Friend Class OR_132
         TextBox3.Text = l_strQuarter + "/" + Mid(l_strYear, 3, 2)
 
         ''Col 7 + Col. 8
-        Dim l_smlTotalAmount As Single
+        Dim l_smlTotalAmount As Decimal
         Dim l_intCount As Integer
         Dim l_decTotalAmount As Decimal
         l_smlTotalAmount = 0 : l_intCount = 0
@@ -51,7 +51,7 @@ Partial Friend Class OR_132
 
         OR_Form132_AddEmployeeSUIInfo(C1FlexGrid1, l_decTotalAmount, l_dateFirstDay, l_dateLastDay)
 
-        l_smlTotalAmount = CSng(l_decTotalAmount)
+        l_smlTotalAmount = CDec(l_decTotalAmount)
         ' The designer sets no fixed rows, so every row is counted as an employee line.
         l_intCount = C1FlexGrid1.Rows.Count
 
@@ -121,7 +121,7 @@ Partial Friend Class OR_132
             l_strPrintContent = l_strPrintContent.ToString.Replace(My.Resources.DecodedString(1322030), "")
             C1PdfDocument1.DrawString(l_strPrintContent, PRTitle_Font, Brushes.Black, l_rtRect, l_rightSF)
 
-            Dim l_sngTotal As Single = 0
+            Dim l_sngTotal As Decimal = 0
             Dim l_intDisplayIndex As Integer = 0
             Dim l_intPosition As Integer = 1
             Dim l_intRowGap As Integer = 24
@@ -225,7 +225,7 @@ Partial Friend Class OR_132
 
 
                     ' The column 5 value is an Object and is added late-bound.
-                    l_sngTotal = CSng(l_sngTotal + C1FlexGrid1.Item(l_icouner, 5))
+                    l_sngTotal = CDec(l_sngTotal + C1FlexGrid1.Item(l_icouner, 5))
 
                     l_intDisplayIndex = l_intDisplayIndex + 1
                 Next
