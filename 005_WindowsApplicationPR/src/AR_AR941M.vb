@@ -56,7 +56,7 @@ Friend Class AR_AR941M
         End If
 
         Dim dtDateFrom, dtDateTo, dtDueDate As Date
-        Dim dTax As Single = 0
+        Dim dTax As Decimal = 0
 
         ' The period runs from the first to the last day of the chosen month. The due date is the
         ' 15th of the next month, and AddMonths rolls December into the next year.
