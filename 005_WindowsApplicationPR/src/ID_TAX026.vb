@@ -86,7 +86,7 @@ Friend Class ID_TAX026
         MyDatabaseContext.ObjectTrackingEnabled = False
 
         Dim query_empInfo_List As Object = Nothing
-        Dim CumulativeAMT As Single = 0
+        Dim CumulativeAMT As Decimal = 0
         ' Any exception here is swallowed. The grid keeps the rows added so far, and TextBox10 is
         ' not updated.
         Try
@@ -154,7 +154,7 @@ Friend Class ID_TAX026
                     ).Select(Function(row) row.IdEmployee).Distinct.ToList
             ''
             Dim sum_Wage_ByPayType As Single = 0
-            Dim sum_PreTaxDeduction As Single = 0
+            Dim sum_PreTaxDeduction As Decimal = 0
             Dim PostID As String = String.Empty
             Dim ComSuiCode As String = String.Empty
             Dim empSsn As String = String.Empty
@@ -282,7 +282,7 @@ Friend Class ID_TAX026
             ' A 25-unit band with LineAlignment Center centres each value vertically below its
             ' scaled Y.
             rc = New RectangleF(intLeft, intTop, 1000, 25)
-            Dim _Total As Single = 0
+            Dim _Total As Decimal = 0
             'SUI ID
             rc.Y = intTop + (TextBox6.Location.Y * dblScaleH)
             rc.X = intLeft + (TextBox6.Location.X * dblScale)
