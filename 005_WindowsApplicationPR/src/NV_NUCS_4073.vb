@@ -63,7 +63,7 @@ Class NV_NUCS_4073
             ' Employees who had a check in the quarter, inclusive of both ends, drive the row
             ' order. Those missing from _EmployeeItems give no row.
             Dim _SUIItems22 = (From _prrd In db.Main_CheckRegister Where (CDate(_prrd.CheckDate) >= datQuarterFirstDay And CDate(_prrd.CheckDate) <= datQuarterLastDay AndAlso _prrd.CheckType.Equals(2)) And _prrd.PR_EmployeeInfo.EmpType <> 3 Select _prrd.IdEmployee Distinct).ToList
-            Dim _GrossPay, _SUI, _TotalGrpPay, _TotalSUI As Single
+            Dim _GrossPay, _SUI, _TotalGrpPay, _TotalSUI As Decimal
             Dim _intCount As Integer
             Dim _strSubTotalPayRate As String = String.Empty
             Dim _strSeqCustomerPONum As String = String.Empty
@@ -190,7 +190,7 @@ Class NV_NUCS_4073
             C1PdfDocument1.DrawString(TextBox6.Text, _objLargeFont, Brushes.Black, _recNext, _strFormat)
             _recNext.X = startX + (TextBox7.Location.X * _sngRatioW)
             C1PdfDocument1.DrawString(_intMilepage.ToString, _objLargeFont, Brushes.Black, _recNext, _strFormat)
-            Dim _sngUnitRate, _sngUnitAmt As Single
+            Dim _sngUnitRate, _sngUnitAmt As Decimal
             _sngUnitRate = 0
             _sngUnitAmt = 0
             Dim _intCou, _intSta, _intOff As Integer
