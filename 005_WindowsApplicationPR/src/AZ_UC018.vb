@@ -281,7 +281,7 @@ Friend Class AZ_UC018
             End If
 
             If C1FlexGrid2.Rows.Count > 0 Then
-                Dim sngTotal As Single = 0.0
+                Dim sngTotal As Decimal = 0.0
 
                 ' Page 2 is produced only when the wage list has rows.
                 TabControl1.SelectedIndex = 1
