@@ -275,7 +275,7 @@ Partial Friend Class AZ_UC018_23
 
             ' The second form page is produced only when C1FlexGrid2 has rows.
             If Me.C1FlexGrid2.Rows.Count > 0 Then
-                Dim sum As Single = 0
+                Dim sum As Decimal = 0
                 Me.TabControl1.SelectedIndex = 1
                 Me.C1PdfDocument1.NewPage()
                 Dim img2 As Image = My.Resources._19_UC_018_2
