@@ -21,28 +21,28 @@ Partial Module Module_Report
         Dim strPayRate As String = String.Empty
 
         'Tong gio lam
-        Dim sngTotalOTHours As Single = 0
+        Dim sngTotalOTHours As Decimal = 0
         Dim sngTotalRegHours As Single = 0
-        Dim sngTotalHours As Single = 0
+        Dim sngTotalHours As Decimal = 0
 
         'Tong pay
-        Dim sngTotal As Single = 0
-        Dim sngTotalTotal As Single = 0
-        Dim sngTotalCompenPay As Single = 0
+        Dim sngTotal As Decimal = 0
+        Dim sngTotalTotal As Decimal = 0
+        Dim sngTotalCompenPay As Decimal = 0
 
         'Pay
         Dim sngOT As Single = 0
-        Dim sngReg As Single = 0
+        Dim sngReg As Decimal = 0
 
         'Hours
-        Dim sngOTHours As Single = 0
-        Dim sngRegHours As Single = 0
+        Dim sngOTHours As Decimal = 0
+        Dim sngRegHours As Decimal = 0
         Dim sngHours As Single = 0
 
         'Total
-        Dim sngTotalPay As Single = 0
+        Dim sngTotalPay As Decimal = 0
 
-        Dim sngCompen As Single = 0
+        Dim sngCompen As Decimal = 0
 
         Try
 
