@@ -44,8 +44,8 @@ Partial Class IN_UC_1_S
         TextBox5.Text = VQuarterStartDate.ToShortDateString
         TextBox6.Text = VQuarterEndDate.ToShortDateString
 
-        Dim VTotalSubjectWagesSUIPaid As Single = GetStateTotalSubjectWagesSUIPaid(VQuarterStartDate, VQuarterEndDate, VStateID)
-        Dim VNetSubjectWagesSUIPaid As Single = GetStateTaxableWagesForSUI(VQuarterStartDate, VQuarterEndDate, VStateID, VSUIRate, Nothing)
+        Dim VTotalSubjectWagesSUIPaid As Decimal = GetStateTotalSubjectWagesSUIPaid(VQuarterStartDate, VQuarterEndDate, VStateID)
+        Dim VNetSubjectWagesSUIPaid As Decimal = GetStateTaxableWagesForSUI(VQuarterStartDate, VQuarterEndDate, VStateID, VSUIRate, Nothing)
 
         TextBox7.Text = FormatNumber(VTotalSubjectWagesSUIPaid, 2)   ' total subject wages
         ' Excess wages are whatever part of total wages is not net subject wages.
