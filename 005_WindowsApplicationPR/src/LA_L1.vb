@@ -17,7 +17,7 @@ Partial Friend Class LA_L1
         Dim strQuarter As String = CStr(g_Quarter)
         Dim dtpFromDate As Date
         Dim dtpToDate As Date
-        Dim sngNonW2Tips As Single
+        Dim sngNonW2Tips As Decimal
 
         ' Quarter 1 to 4 maps to start months 1, 4, 7, 10 (Q3 gives 3*3-2 = 7, so July 1); any
         ' other quarter makes New Date throw.
@@ -38,7 +38,7 @@ Partial Friend Class LA_L1
         TextBox7.Text = GetStateID(strState, PR_StateIDType._SWTID)
 
         sngNonW2Tips = 0
-        sngNonW2Tips = CSng(GetStateDeductionAmountExept1099(dtpFromDate, dtpToDate, strState, PR_DeductionDefault._StateWT))
+        sngNonW2Tips = CDec(GetStateDeductionAmountExept1099(dtpFromDate, dtpToDate, strState, PR_DeductionDefault._StateWT))
         TextBox8.Text = FormatNumber(sngNonW2Tips, 0)
 
         TextBox9.Text = "0"
