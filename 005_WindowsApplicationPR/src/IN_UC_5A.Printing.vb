@@ -53,7 +53,7 @@ Partial Class IN_UC_5A
 
 
             'Loop to print each record -- Detail Part
-            Dim dTotalAMount As Single = 0
+            Dim dTotalAMount As Decimal = 0
 
             headerArea.Y = StartY + TextBox1.Location.Y * ImgWidth
             headerArea.X = StartX + TextBox1.Location.X * ImgHeight
