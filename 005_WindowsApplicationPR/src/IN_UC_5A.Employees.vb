@@ -11,9 +11,9 @@ Partial Friend Class IN_UC_5A
     Private Sub AddEmployeeSUIInfo(ByVal datQuarterFirstDay As Date, ByVal datQuarterLastDay As Date)
         Dim i, j As Object
         Dim sCurState As String = GetStateCode(g_strState)
-        Dim dblSUI, dblTaxableWages As Single
+        Dim dblSUI, dblTaxableWages As Decimal
 
-        Dim sngCheckAmountTotal As Single
+        Dim sngCheckAmountTotal As Decimal
         ' The grid is emptied first so that rerunning the report rebuilds it rather than
         ' adding rows to the old ones.
         C1FlexGrid1.Clear(C1.Win.C1FlexGrid.ClearFlags.UserData)
