@@ -156,9 +156,9 @@ Partial Friend Class OH_SchoolDistrictTaxReport
         Dim dbContext As New MyDatabaseContext(g_strConnectionString)
         dbContext.ObjectTrackingEnabled = False
 
-        Dim dblW2Wages As Single = 0
-        Dim dblNotW2Wages As Single = 0
-        Dim dblStateTax As Single = 0
+        Dim dblW2Wages As Decimal = 0
+        Dim dblNotW2Wages As Decimal = 0
+        Dim dblStateTax As Decimal = 0
 
         Try
             ' Only checks of type 2 and OH deduction rows count. Distinct gives one row per
