@@ -51,12 +51,12 @@ Friend Class AR_AR3MAR
         TextBox35.Text = Now.ToShortDateString
         TextBox36.Text = myHashCompaytTable(8)
         'Employer
-        Dim TotalTaxWithheldAmount0 As Single = 0
-        Dim TotalTaxPaidAmount0 As Single = 0
+        Dim TotalTaxWithheldAmount0 As Decimal = 0
+        Dim TotalTaxPaidAmount0 As Decimal = 0
 
         For intMonthDetail As Integer = 1 To 12
-            Dim dblTaxWithheldAmount As Single = 0
-            Dim dblTaxPaidAmount As Single = 0
+            Dim dblTaxWithheldAmount As Decimal = 0
+            Dim dblTaxPaidAmount As Decimal = 0
             Call CalculateReport(intMonthDetail, dblTaxWithheldAmount, dblTaxPaidAmount)
             ' Months with a zero amount stay empty, and printing skips empty boxes, so those lines
             ' stay blank on the form.
@@ -88,7 +88,7 @@ Friend Class AR_AR3MAR
 
     End Sub
 
-    Private Sub CalculateReport(ByVal intMonth As Integer, ByRef dblTaxWithheldAmount As Single, ByRef dblTaxPaidAmount As Single)
+    Private Sub CalculateReport(ByVal intMonth As Integer, ByRef dblTaxWithheldAmount As Decimal, ByRef dblTaxPaidAmount As Decimal)
 
         Dim DateFrom As Date = New Date(g_Year, intMonth, 1)
         ' This is the last day of the month. For month 2 in a leap year it is the 29th, because it
