@@ -11,7 +11,7 @@ Friend Class KY_42A806
 
     Private Sub RetrieveInfomation()
         Dim fui As Integer
-        Dim mwf, mwc As Single
+        Dim mwf, mwc As Decimal
         Dim tmpstate As String
         Dim rdict As Hashtable
         Dim yrtext As String
