@@ -39,10 +39,10 @@ Friend Class MA_M_3
         TextBox8.Text = sinWorker.ToString
         TextBox9.Text = FormatNumber(dblWithholdAmount, 2)
         TextBox10.Text = FormatNumber(dblWithholdAmount, 2)
-        Dim dblQtrTotal As Single = 0
+        Dim dblQtrTotal As Decimal = 0
         Dim intQuarter As Integer
         For intQuarter = 1 To 4
-            Dim dblTaxWithheldAmount As Single = 0
+            Dim dblTaxWithheldAmount As Decimal = 0
             CalculateReport(intQuarter, dblTaxWithheldAmount)
             myTextBoxArray0(intQuarter - 1).Text = FormatNumber(dblTaxWithheldAmount, 2)
             dblQtrTotal = dblQtrTotal + dblTaxWithheldAmount
@@ -50,7 +50,7 @@ Friend Class MA_M_3
         TextBox11.Text = FormatNumber(dblQtrTotal, 2)
         TextBox16.Text = FormatNumber(dblQtrTotal, 2)
     End Sub
-    Private Sub CalculateReport(ByVal intQuarter As Integer, ByRef dblTaxWithheldAmount As Single)
+    Private Sub CalculateReport(ByVal intQuarter As Integer, ByRef dblTaxWithheldAmount As Decimal)
         ' First month of the quarter is 3*q-2, e.g. q=2 gives April. A quarter outside 1 to 4
         ' throws.
         Dim dtmFirstDay As Date = New DateTime(Utility.g_Year, 3 * intQuarter - 2, 1)
