@@ -56,8 +56,8 @@ Friend Class MA_M_3M
         TextBox9.Text = FormatNumber(sngMonthlyTotalEarnings, 2)
         TextBox10.Text = FormatNumber(sngMonthlyTotalEarnings, 2)
 
-        Dim dblTaxWithheldAmount As Single
-        Dim dblTotalTaxWithheldAmount As Single
+        Dim dblTaxWithheldAmount As Decimal
+        Dim dblTotalTaxWithheldAmount As Decimal
         Dim indxMonth As Integer
         dblTotalTaxWithheldAmount = 0
         ' The yearly total is the sum of the unrounded monthly amounts, so it can differ by a cent
@@ -72,14 +72,14 @@ Friend Class MA_M_3M
 
         TextBox24.Text = FormatNumber(dblTotalTaxWithheldAmount, 2)
     End Sub
-    Private Sub CalculateReport(ByVal intMonth As Integer, ByRef dblTaxWithheldAmount As Single)
+    Private Sub CalculateReport(ByVal intMonth As Integer, ByRef dblTaxWithheldAmount As Decimal)
         Dim dteFromDate As New Date(g_Year, intMonth, 1)
         Dim dteToDate As Date
         Dim dteTempDate As New Date(g_Year, intMonth, 1)
         ' One month plus one day back gives the last day of the month, for example day 29 for
         ' month 2 of a leap year.
         dteToDate = dteTempDate.AddMonths(1).AddDays(-1)
-        dblTaxWithheldAmount = CSng(GetStateDeductionAmountExept1099(dteFromDate, dteToDate, g_strState, PR_DeductionDefault._StateWT))
+        dblTaxWithheldAmount = CDec(GetStateDeductionAmountExept1099(dteFromDate, dteToDate, g_strState, PR_DeductionDefault._StateWT))
     End Sub
 
     Private Sub ActPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrint.Click
