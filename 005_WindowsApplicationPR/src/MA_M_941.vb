@@ -36,9 +36,9 @@ Friend Class MA_M_941
 
         TextBox7.Text = GetNumberOfEmployeesSubjecttoSWTForState(startMonth, endMonth, g_strState)
 
-        Dim subjectToFedSWT As Single
+        Dim subjectToFedSWT As Decimal
         subjectToFedSWT = 0
-        subjectToFedSWT = Convert.ToSingle(GetStateDeductionAmountExept1099(startMonth, endMonth, g_strState, PR_DeductionDefault._StateWT))
+        subjectToFedSWT = Convert.ToDecimal(GetStateDeductionAmountExept1099(startMonth, endMonth, g_strState, PR_DeductionDefault._StateWT))
         TextBox8.Text = FormatNumber(subjectToFedSWT, 2)
 
         TextBox9.Text = "0.00"
