@@ -47,7 +47,7 @@ Friend Class MA_M_942
 
         TextBox7.Text = GetNumberOfEmployeesSubjecttoSWTForState(dtSDate, dtEDate, g_strState)
 
-        Dim amt As Single = 0
+        Dim amt As Decimal = 0
         amt = GetStateDeductionAmountExept1099(dtSDate, dtEDate, g_strState, PR_DeductionDefault._StateWT)
         TextBox8.Text = FormatNumber(amt, 2)
         TextBox9.Text = "0"
