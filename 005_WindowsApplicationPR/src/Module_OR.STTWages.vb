@@ -25,9 +25,7 @@ Partial Module Module_OR
                        Where p.CheckDate >= datFirstDay And p.CheckDate <= datLastDay AndAlso
                        p.CheckType.Equals(2) And p.PR_EmployeeInfo.EmpType <> 1).Select(Function(c) c.IdEmployee).Distinct().ToList()
 
-            ' Each employee's sum is kept as a Single and only becomes a Decimal when added to the
-            ' total.
-            Dim intEmployeeWage As Single = 0
+            Dim intEmployeeWage As Decimal = 0
             Dim strPostID As String = String.Empty
             Dim strStateCode As String = String.Empty
 
