@@ -26,8 +26,8 @@ Partial Module Module_Report
         Dim l_stringFormat As New StringFormat
         Dim l_Row As Integer = 0
         Dim TotalrecordCount As New Integer
-        Dim sngTotalGross, sngTotalPreTax, sngTotalTax, sngTotalDeduction, sngTotalNet As Single
-        Dim sngFinalTotalGross, sngFinalTotalPreTax, sngFinalTotalTax, sngFinalTotalDeduction, sngFinalTotalNet As Single
+        Dim sngTotalGross, sngTotalPreTax, sngTotalTax, sngTotalDeduction, sngTotalNet As Decimal
+        Dim sngFinalTotalGross, sngFinalTotalPreTax, sngFinalTotalTax, sngFinalTotalDeduction, sngFinalTotalNet As Decimal
         Dim db As New MyDatabaseContext(g_strConnectionString)
         ' The query is read-only; with tracking off, the context cannot submit changes.
         db.ObjectTrackingEnabled = False
@@ -74,7 +74,7 @@ Partial Module Module_Report
                     sngTotalPreTax = 0
                     sngTotalTax = 0
                     sngTotalDeduction = 0
-                    sngTotalNet = Convert.ToSingle(CDec(CheckRecord.checkNet))
+                    sngTotalNet = CDec(CheckRecord.checkNet)
 
                     AddBodyLineForPayrollListEntriesReport(_c1pdf, 120 + l_Row, fontReportValueSmall, CheckRecord.employeeCode, CheckRecord.checkDate, CheckRecord.checkNumber, _
                       sngTotalGross.ToString("####0.00"), sngTotalPreTax.ToString("####0.00"), _
