@@ -33,7 +33,7 @@ Partial Module Module_Report
         strWCCode = String.Empty
         strEmployeeCodeName = String.Empty
 
-        Dim total_RegWages, totalOTWages, totalDTWages, total_WCPay, total_WCRate As Single
+        Dim total_RegWages, totalOTWages, totalDTWages, total_WCPay, total_WCRate As Decimal
         total_RegWages = 0
         totalOTWages = 0
         totalDTWages = 0
@@ -42,7 +42,7 @@ Partial Module Module_Report
 
         Dim RegHours, RegWages,
         OTHours, OTWages, DTHours, DTWages,
-        WC_pay_Rate, WC_Pay As Single
+        WC_pay_Rate, WC_Pay As Decimal
         RegWages = 0
         OTWages = 0
         DTWages = 0
