@@ -59,7 +59,7 @@ Partial Class NV_NUCS_4072
                                         And p.PR_EmployeeInfo.EmpType <> 3
                                     Select p.IdEmployee Distinct).ToList
 
-            Dim sngWages As Single = 0, sngTipsWage As Single = 0, sngTotalWage As Single = 0, sngTotalTipsWage As Single = 0
+            Dim sngWages As Decimal = 0, sngTipsWage As Decimal = 0, sngTotalWage As Decimal = 0, sngTotalTipsWage As Decimal = 0
             Dim strUserName As String = String.Empty, strSUI As String = String.Empty
 
             Dim intEmployeeCount As Integer = 0
