@@ -171,10 +171,10 @@ Friend Class NY_NYS_45_ATT_19
             Dim n1 As Integer = 0
             Dim n2 As Integer = 1 'start 1,1
             Dim n3 As Integer = 24
-            Dim s1 As Single = 0
+            Dim s1 As Decimal = 0
 
-            Dim s7 As Single = 0
-            Dim s8 As Single = 0
+            Dim s7 As Decimal = 0
+            Dim s8 As Decimal = 0
 
             ' Row 0 is the grid's header row and is skipped. With no data rows, the loop does not
             ' run and zero totals print on the single page.
@@ -328,7 +328,7 @@ Friend Class NY_NYS_45_ATT_19
 
                 ' The sums are taken after drawing and are reset at each page break, so the footer
                 ' totals are per page, not running totals. Option Strict Off lets the grid cell
-                ' objects be added to Single directly.
+                ' objects be added to Decimal directly.
                 s1 = s1 + Me.C1FlexGrid(i, 5) '總薪資
                 s7 = s7 + Me.C1FlexGrid(i, 6) '總薪資統計
                 s8 = s8 + Me.C1FlexGrid(i, 7) '總薪資統計
