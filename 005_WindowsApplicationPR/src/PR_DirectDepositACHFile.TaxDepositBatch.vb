@@ -47,8 +47,8 @@ Partial Friend Class PR_DirectDepositACHFile
                 ' The state IDs do not vary by row, so they are read once before the loop.
                 Dim strDFIAccountNumber_SUIID As String = RemoveSpecialCharacters(GetStateID("", PR_StateIDType._SUIID), False)
                 Dim strDFIAccountNumber_SWTID As String = RemoveSpecialCharacters(GetStateID("", PR_StateIDType._SWTID), False)
-                Dim fTransaction15 As Single = 0
-                Dim fTransaction16 As Single = 0
+                Dim fTransaction15 As Decimal = 0
+                Dim fTransaction16 As Decimal = 0
                 Dim fAmountField As Single = 0
                 Dim fPaymentAmount As Single = 0
                 Dim strAddendaTypeCode As Object
