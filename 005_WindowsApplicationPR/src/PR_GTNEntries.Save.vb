@@ -319,7 +319,7 @@ Partial Class PR_GTNEntries
                     TextBox5.Text = TextBox1.Text
                     ' These form totals add this check's gross and hours to what is already shown.
                     ' For example, 1,000.00 shown plus a 250.00 gross displays 1,250.00.
-                    TextBox7.Text = FormatCurrency(Convert.ToSingle(ConvertCurrentToDouble(TextBox7.Text)) + m_dblTotalGrossAmount, 2)
+                    TextBox7.Text = FormatCurrency(ConvertCurrentToDouble(TextBox7.Text) + CDec(m_dblTotalGrossAmount), 2)
                     TextBox8.Text = FormatNumber(Val(TextBox8.Text) + m_dblTotalRegHours, 2)
                     TextBox9.Text = FormatNumber(Val(TextBox9.Text) + m_dblTotalOTHours, 2)
                     TextBox10.Text = FormatNumber(Val(TextBox10.Text) + m_dblTotalDTHours, 2)
