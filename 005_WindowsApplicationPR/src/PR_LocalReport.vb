@@ -111,9 +111,9 @@ Friend Class PR_LocalReport
             '///////////////////////////////////////////////////////////////////////////////////
             Dim L_objManager As New WELSANOR.MainSecurityManager
             Dim L_SSN As String = String.Empty
-            Dim L_iBasic As Single = 0
-            Dim L_iBasicOther As Single = 0
-            Dim L_iadjuestment As Single = 0
+            Dim L_iBasic As Decimal = 0
+            Dim L_iBasicOther As Decimal = 0
+            Dim L_iadjuestment As Decimal = 0
             Dim L_bintheRollQualified As Boolean = False
             Dim L_bIsSpecialEmp As Boolean = False
 
@@ -184,7 +184,7 @@ Friend Class PR_LocalReport
                                             If L_bIsSpecialEmp = True Then
                                                 If L_Employee_List(0).FWT = True Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasic += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasic += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                                 ' A match on IdLocal is checked against the
@@ -193,12 +193,12 @@ Friend Class PR_LocalReport
                                                 If L_objPayInfo.IdLocal = l_objLocal.LocalID Then
                                                     If L_Employee_List(0).Local = True Then
                                                         If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                            L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                            L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                         End If
                                                     End If
                                                 ElseIf L_Employee_List(0).OLocal = True Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                             Else
@@ -207,18 +207,18 @@ Friend Class PR_LocalReport
                                                 ' count.
                                                 If L_Employee_List(0).FWT = True AndAlso (L_BasicPayTypeList(0).FWT = True) Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasic += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasic += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                                 If L_objPayInfo.IdLocal = l_objLocal.LocalID Then
                                                     If L_Employee_List(0).Local = True AndAlso (L_BasicPayTypeList(0).Local = True) Then
                                                         If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                            L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                            L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                         End If
                                                     End If
                                                 ElseIf L_Employee_List(0).OLocal = True AndAlso (L_BasicPayTypeList(0).OLocal = True) Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                             End If
@@ -233,38 +233,38 @@ Friend Class PR_LocalReport
                                             If L_bIsSpecialEmp = True Then
                                                 If L_Employee_List(0).FWT = True Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasic += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasic += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                                 If L_objPayInfo.IdLocal = l_objLocal.LocalID Then
                                                     If L_Employee_List(0).Local = True Then
                                                         If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                            L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                            L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                         End If
                                                     End If
                                                 ElseIf L_Employee_List(0).OLocal = True Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                             Else
                                                 If L_Employee_List(0).FWT = True AndAlso (L_BasicPreTaxDeductionList(0).FWT = L_bintheRollQualified _
                                                                                           OrElse L_bIsSpecialEmp = True AndAlso L_bintheRollQualified = True) Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasic += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasic += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                                 If L_objPayInfo.IdLocal = l_objLocal.LocalID Then
                                                     If L_Employee_List(0).Local = True AndAlso (L_BasicPreTaxDeductionList(0).Local = L_bintheRollQualified _
                                                                                                 OrElse L_bIsSpecialEmp = True AndAlso L_bintheRollQualified = True) Then
                                                         If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                            L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                            L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                         End If
                                                     End If
                                                 ElseIf L_Employee_List(0).OLocal = True AndAlso (L_BasicPreTaxDeductionList(0).OLocal = L_bintheRollQualified _
                                                                                                 OrElse L_bIsSpecialEmp = True AndAlso L_bintheRollQualified = True) Then
                                                     If Not IsNothing(L_objPayInfo.TotalAmount) Then
-                                                        L_iBasicOther += CSng(L_objPayInfo.TotalAmount)
+                                                        L_iBasicOther += CDec(L_objPayInfo.TotalAmount)
                                                     End If
                                                 End If
                                             End If
@@ -279,7 +279,7 @@ Friend Class PR_LocalReport
                                     ' current row.
                                     If L_objDeduct.LocalID = l_objLocal.LocalID Then
                                         If Not IsNothing(L_objDeduct.Amount) Then
-                                            L_iadjuestment += CSng(L_objDeduct.Amount)
+                                            L_iadjuestment += CDec(L_objDeduct.Amount)
                                         End If
                                     End If
                                 Next
