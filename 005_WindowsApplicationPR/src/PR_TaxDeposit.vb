@@ -167,7 +167,7 @@ Partial Class PR_TaxDeposit
     Private Sub CalculateTotal()
         Try
 
-            Dim sngAmount As Single = 0.0
+            Dim sngAmount As Decimal = 0.0
             Dim i As Integer
 
             With C1FlexGrid1
