@@ -67,12 +67,12 @@ Partial Class SC_WH_1605
 
 
         ''line 1
-        Dim liability As Single = 0
-        liability = Convert.ToSingle(GetStateDeductionAmountExept1099(Sdate, Edate, g_strState, PR_DeductionDefault._StateWT))
+        Dim liability As Decimal = 0
+        liability = Convert.ToDecimal(GetStateDeductionAmountExept1099(Sdate, Edate, g_strState, PR_DeductionDefault._StateWT))
         Me.TextBox10.Text = FormatNumber(liability, 2)
 
-        Dim paid As Single = 0
-        paid = Convert.ToSingle(GetTaxesDepositPaid(g_Year, Sdate, Edate, PR_Subject._SWT, state, 0))
+        Dim paid As Decimal = 0
+        paid = Convert.ToDecimal(GetTaxesDepositPaid(g_Year, Sdate, Edate, PR_Subject._SWT, state, 0))
         Me.TextBox11.Text = FormatNumber(paid, 2)
 
         ' Only one of the two result boxes is filled. An exact match shows 0.00 as overpaid and
