@@ -114,7 +114,7 @@ Partial Class WA_IndustrialInsuranceReport
 
         Dim RRate As Single
         Dim TotalHours As Single
-        Dim TotalEmployeeWages As Single
+        Dim TotalEmployeeWages As Decimal
 
         Dim myentities As New MyDatabaseContext(g_strConnectionString)
         ' The data is only read, so change tracking is not needed.
