@@ -333,9 +333,10 @@ Friend Class KS_K_CNS_100
                 '=========================================================================================================
                 C1PdfDocument1.NewPage()
                 ' Controls on a scrolled Panel2 report Locations shifted up by the scroll amount.
-                ' Adding it back through yPos keeps this and every later page aligned.
+                ' Adding it back through yPos, scaled like the Locations, keeps this and every later
+                ' page aligned.
                 If C1PictureBox2.Location.Y < 0 Then
-                    yPos = -1 * C1PictureBox2.Location.Y
+                    yPos = -1 * C1PictureBox2.Location.Y * HRatio
                 End If
 
                 If blnPrintOverlay = False Then
@@ -464,7 +465,7 @@ Friend Class KS_K_CNS_100
 
                     rc.X = xPos + (TextBox30.Location.X * VRatio)
                     If IsNothing(C1FlexGrid2(j, 6)) = False Then
-                        C1PdfDocument1.DrawString("$0.00", font, Brushes.Black, rc, format)
+                        C1PdfDocument1.DrawString(C1FlexGrid2(j, 6).ToString.Replace("$", ""), font, Brushes.Black, rc, format)
                     End If
 
                     dblMonth1NoEmp += C1FlexGrid2(j, 5)

@@ -30,8 +30,8 @@ Friend Class MA_M_3
         TextBox6.Text = strYear
 
         Dim sinWorker As Integer = 0
-        Dim dblWages As Single = 0
-        Dim dblWithholdAmount As Single = 0
+        Dim dblWages As Decimal = 0
+        Dim dblWithholdAmount As Decimal = 0
         RetrieveStateW2Information(sinWorker, dblWages, dblWithholdAmount, Utility.g_Year, Utility.g_strState)
         ' The form repeats the worker count, the withholding total and the quarter total in two
         ' boxes each, so each value is written twice.
@@ -39,10 +39,10 @@ Friend Class MA_M_3
         TextBox8.Text = sinWorker.ToString
         TextBox9.Text = FormatNumber(dblWithholdAmount, 2)
         TextBox10.Text = FormatNumber(dblWithholdAmount, 2)
-        Dim dblQtrTotal As Single = 0
+        Dim dblQtrTotal As Decimal = 0
         Dim intQuarter As Integer
         For intQuarter = 1 To 4
-            Dim dblTaxWithheldAmount As Single = 0
+            Dim dblTaxWithheldAmount As Decimal = 0
             CalculateReport(intQuarter, dblTaxWithheldAmount)
             myTextBoxArray0(intQuarter - 1).Text = FormatNumber(dblTaxWithheldAmount, 2)
             dblQtrTotal = dblQtrTotal + dblTaxWithheldAmount
@@ -50,7 +50,7 @@ Friend Class MA_M_3
         TextBox11.Text = FormatNumber(dblQtrTotal, 2)
         TextBox16.Text = FormatNumber(dblQtrTotal, 2)
     End Sub
-    Private Sub CalculateReport(ByVal intQuarter As Integer, ByRef dblTaxWithheldAmount As Single)
+    Private Sub CalculateReport(ByVal intQuarter As Integer, ByRef dblTaxWithheldAmount As Decimal)
         ' First month of the quarter is 3*q-2, e.g. q=2 gives April. A quarter outside 1 to 4
         ' throws.
         Dim dtmFirstDay As Date = New DateTime(Utility.g_Year, 3 * intQuarter - 2, 1)

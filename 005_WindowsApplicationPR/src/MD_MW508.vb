@@ -42,7 +42,7 @@ Friend Class MD_MW508
         Dim strState As String
         Dim strYear As String
         Dim intError As Integer
-        Dim dblTaxWithheldAmount, dblTotalWages As Single
+        Dim dblTaxWithheldAmount, dblTotalWages As Decimal
         Dim htCompany As Hashtable
 
         strState = g_strState
@@ -164,7 +164,7 @@ Friend Class MD_MW508
                 myImage1 = My.Resources.MW508_23
             Case 2022
                 myImage1 = My.Resources.MW508_22
-            Case 2021
+            Case Else
                 myImage1 = My.Resources.MW508_21
         End Select
 

@@ -9,7 +9,7 @@ Partial Module Module_Calculation
     Friend Function GetPayTypeSubjectFlag(ByVal strID As String, SubjectType As PR_Subject) As Boolean
         Dim blo As Boolean = False
         Try
-            Dim _db As New MyDatabaseContext(g_strConnectionString)
+            Using _db As New MyDatabaseContext(g_strConnectionString)
             _db.ObjectTrackingEnabled = False
             ' First throws when no pay type matches; the Catch turns that into False.
             Dim pay_code = (From pt In _db.PR_PayType Where pt.IdDescription = CDbl(strID)).First
@@ -34,6 +34,7 @@ Partial Module Module_Calculation
                         blo = CBool(pay_code.WC)
                 End Select
             End If
+            End Using
             Return blo
         Catch ex As Exception
             Return False
@@ -46,7 +47,7 @@ Partial Module Module_Calculation
     Friend Function GetPreTaxSubjectFlag(ByVal strID As String, SubjectType As PR_Subject) As Boolean
         Dim blo As Boolean = False
         Try
-            Dim _db As New MyDatabaseContext(g_strConnectionString)
+            Using _db As New MyDatabaseContext(g_strConnectionString)
             _db.ObjectTrackingEnabled = False
             Dim pre_id = (From pt In _db.PR_PreTaxDeduction Where pt.IdDescription = CDbl(strID)).FirstOrDefault
             If pre_id IsNot Nothing Then
@@ -55,6 +56,7 @@ Partial Module Module_Calculation
                         blo = CBool(pre_id.WC)
                 End Select
             End If
+            End Using
             Return blo
         Catch ex As Exception
             Return False
@@ -82,13 +84,13 @@ Partial Module Module_Calculation
         Try
             Dim strSelect As String = String.Empty
             strSelect += "SELECT * FROM PR_Deduction_Table " +
-                         " WHERE ACCUM_EndDate >= '" + datFirstDayThisYear.ToShortDateString + "' AND " +
-                               "ACCUM_EndDate <= '" + datQuarterLastDay.ToShortDateString + "'" +
+                         " WHERE ACCUM_EndDate >= '" + datFirstDayThisYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                               "ACCUM_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "'" +
                                " ORDER BY ACCUM_EndDate, EmployeeNumber, ACCUM_Type"
             Dim dtDeduction As DataTable = QueryDatabaseForTable("PR_Deduction_Table", strSelect)
             strSelect = "SELECT * FROM PR_Payroll_Deduction_Table" +
-                            " WHERE AccumDeduct_EndDate >= '" + datFirstDayThisYear.ToShortDateString + "' AND " +
-                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToShortDateString + "' AND " +
+                            " WHERE AccumDeduct_EndDate >= '" + datFirstDayThisYear.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
                                   "STATE = '" + Replace(strState, "'", "''") + "' " +
                             " ORDER BY AccumDeduct_EndDate, ACCUM_Type, EmployeeNumber, STATE"
             Dim dtPayrollDeduceTable As DataTable = QueryDatabaseForTable("PR_Previous_Payroll_Deduction_Table", strSelect)            'Along with state code.
@@ -102,19 +104,20 @@ Partial Module Module_Calculation
             Dim flagcontinous As Boolean = False
             Dim strFilter As String = String.Empty
             Dim sumforState, balanceState, sumform As Decimal
+            Dim processedEmployees As New System.Collections.Generic.HashSet(Of String)
 
             ' With an employee ID, only that employee's quarter rows drive the loop. Otherwise
             ' every employee's rows do.
             If Not IsNothing(strEmployeeID) Then
                 strSelect = "SELECT * FROM PR_Payroll_Deduction_Table " +
-                           " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToShortDateString + "' AND " +
-                                 "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToShortDateString + "' " +
+                           " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                                 "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' " +
                                  " AND EmployeeNumber = '" + Replace(strEmployeeID, "'", "''") + "'" +
                            " ORDER BY AccumDeduct_EndDate, ACCUM_Type, EmployeeNumber, STATE"
             Else
                 strSelect = "SELECT * FROM PR_Payroll_Deduction_Table " +
-                            " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToShortDateString + "' AND " +
-                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToShortDateString + "'" +
+                            " WHERE AccumDeduct_EndDate >= '" + datQuarterFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "' AND " +
+                                  "AccumDeduct_EndDate <= '" + datQuarterLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "'" +
                             " ORDER BY AccumDeduct_EndDate, ACCUM_Type, EmployeeNumber, STATE"
             End If
             Dim reader As SqlCeDataReader
@@ -129,17 +132,16 @@ Partial Module Module_Calculation
                             Do While reader.Read
                                 strFilter = "EmployeeNumber = " + reader.Item("EmployeeNumber").ToString
                                 rowQuarterlyDeduction = dtQuarterlyDeduction.Select(strFilter)
-                                If rowQuarterlyDeduction.Length <> 0 Then
+                                If rowQuarterlyDeduction.Length <> 0 AndAlso processedEmployees.Add(reader.Item("EmployeeNumber").ToString) Then
                                     ' The quarter total and year-to-date balance restart for each
                                     ' reader row.
                                     sumforState = 0 : balanceState = 0
                                     strFilter = "EmployeeNumber = " + reader.Item("EmployeeNumber").ToString
                                     FWT = dtDeduction.Select(strFilter, "")
-                                    ' When column 62 is null, flagcontinous keeps its value from
-                                    ' the previous row.
+                                    flagcontinous = False
                                     If Not IsDBNull(rowQuarterlyDeduction(0).Item(62)) Then flagcontinous = CBool(rowQuarterlyDeduction(0).Item(62))
                                     For irow = 0 To FWT.GetUpperBound(0)
-                                        strFilter = "EmployeeNumber =" + FWT(irow)(0).ToString
+                                        strFilter = "EmployeeNumber =" + FWT(irow)(0).ToString + " AND AccumDeduct_EndDate = #" + CDate(FWT(irow).Item("ACCUM_EndDate")).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "# AND ACCUM_Type = " + FWT(irow).Item("ACCUM_Type").ToString
                                         statetax = dtPayrollDeduceTable.Select(strFilter, "EmployeeNumber")
                                         sumform = 0
                                         For jrow = 0 To statetax.GetUpperBound(0)
@@ -196,17 +198,18 @@ Partial Module Module_Calculation
                             Loop
                         End Using
                     Catch ex As Exception
-                        ' A read error is shown to the user, and the total gathered so far is
-                        ' still returned.
+                        ' A read error is shown to the user and then passed to the caller.
                         MsgBox(ex.Message)
                         sqlConnect.Close()
+                        Throw
                     End Try
                 End Using
             End Using
             GetStateSubjestWagesForSUI = dblTotalPayrollCashTips
         Catch ex As Exception
-            ' Any other failure, such as a failed table query or open, returns zero.
+            ' Any other failure, such as a failed table query or open, is passed to the caller.
             GetStateSubjestWagesForSUI = decimal.Zero
+            Throw
         End Try
 
     End Function

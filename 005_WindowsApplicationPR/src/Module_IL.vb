@@ -29,17 +29,17 @@ Module Module_IL
                       & "salary_employee.MSG_EmployeeName, salary_employee.OUID, salary_employee.EmployeeName " _
                       & "FROM salary_report_timeentrydetail INNER JOIN " _
                       & "salary_employee ON salary_report_timeentrydetail.EmployeeID = salary_employee.EmployeeID " _
-                      & "WHERE (salary_report_timeentrydetail.TransDate >= N'" & datFirstDay.ToShortDateString & "') " _
-                      & "AND (salary_report_timeentrydetail.TransDate <= N'" & datLastDay.ToShortDateString & "') "
+                      & "WHERE (salary_report_timeentrydetail.TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
+                      & "AND (salary_report_timeentrydetail.TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') "
 
-        ' Dates go into the SQL as text in the current culture's short date format. Both ends of
+        ' Dates go into this SQL as text in an invariant year-month-day form. Both ends of
         ' the range are inclusive.
         Dim dt_report_timeentrydetail As DataTable = QueryDatabaseForTable("salary_report_timeentrydetail", dtWhere)
 
         'AdvPayInfo
         dtWhere = "SELECT Sequence, Adv_PayInfoID, HoursIncluded, Advanced_PayTypeHourID FROM adv_paysetup " _
-                     & "WHERE (TransDate >= N'" & datFirstDay.ToShortDateString & "') " _
-                     & "AND (TransDate <= N'" & datLastDay.ToShortDateString & "') " _
+                     & "WHERE (TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
+                     & "AND (TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
                      & "AND (State = N'" & strState & "') "
 
         Dim dt_adv_paysetup As DataTable = QueryDatabaseForTable("adv_paysetup", dtWhere)
@@ -49,8 +49,8 @@ Module Module_IL
                      & "FROM salary_report_paycode INNER JOIN " _
                       & "salary_paycodes ON salary_report_paycode.PaycodeID = salary_paycodes.PaycodeID INNER JOIN " _
                       & "salary_paycodesoutputmethods ON salary_paycodes.OutputMethodID1 = salary_paycodesoutputmethods.OutputMethodID " _
-                     & "WHERE (salary_report_paycode.TransDate >= N'" & datFirstDay.ToShortDateString & "') " _
-                     & "AND (salary_report_paycode.TransDate <= N'" & datLastDay.ToShortDateString & "') " _
+                     & "WHERE (salary_report_paycode.TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
+                     & "AND (salary_report_paycode.TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "') " _
                      & "AND (salary_report_paycode.ReportID = N'IL') AND salary_paycodesoutputmethods.Name <> N'' AND salary_paycodes.State = N'" & strState & "' " _
                      & "ORDER BY salary_paycodes.MSG_PrintID"
 
@@ -103,7 +103,7 @@ Module Module_IL
                                & "salary_employee.G_L_Number ,salary_employee.EmployeeNum, salary_employee.IsAgency , salary_employee.MSG_G_L_Number, salary_Employee.SS , salary_employee.ProcessYear , salary_employee.ProcessQuarter, " _
                                & "salary_report_transaction.Transdate, salary_report_transaction.TransAmount ,salary_report_transaction.PaycodeID , salary_report_transaction.PP ,salary_report_transaction.HourTypeID , salary_report_transaction.SecondaryAmount , salary_report_transaction.TaxState , salary_report_transaction.SUIState " _
                                & "FROM salary_report_transaction INNER JOIN salary_employee ON salary_report_transaction.EmployeeNum = salary_employee.EmployeeNum " _
-                               & "WHERE salary_report_transaction.TransDate >= N'" & datFirstDay.ToShortDateString & "' AND salary_report_transaction.TransDate <= N'" & datLastDay.ToShortDateString & "' "
+                               & "WHERE salary_report_transaction.TransDate >= N'" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND salary_report_transaction.TransDate <= N'" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' "
 
         Using cn As New SqlServerCe.SqlCeConnection(g_strConnectionString)
             Using cmd As New SqlServerCe.SqlCeCommand(dtWhere, cn)
@@ -168,10 +168,9 @@ Module Module_IL
                                                 strEmpInfo = "Adv_PayInfoID = " & datAdvPayInfo(lngCnt).Item(19).ToString
                                                 datIncludeInfo = dt_report_il.Select(strEmpInfo)
 
-                                                ' Index 0 requires at least one matching row. An
-                                                ' empty match throws, which ends the whole read at
-                                                ' the Catch below.
-                                                If CBool(datIncludeInfo(0).Item(4)) Then
+                                                ' Index 0 is read only when at least one row
+                                                ' matches, so an empty match adds nothing.
+                                                If datIncludeInfo.Length <> 0 AndAlso CBool(datIncludeInfo(0).Item(4)) Then
                                                     dblAmount += datAdvPayInfo(lngCnt).Item(11)
                                                 End If
                                             Else
@@ -182,8 +181,8 @@ Module Module_IL
                                                 ' True. The amount counts only when column 6 equals
                                                 ' that result. For example, a 2 counts the amount
                                                 ' only where column 6 is False.
-                                                bolIncludeInReport = CBool(IIf(datIncludeInfo(0).Item(1) = 2, False, True))
-                                                If datIncludeInfo(0).Item(6) = bolIncludeInReport Then
+                                                If datIncludeInfo.Length <> 0 Then bolIncludeInReport = CBool(IIf(datIncludeInfo(0).Item(1) = 2, False, True))
+                                                If datIncludeInfo.Length <> 0 AndAlso datIncludeInfo(0).Item(6) = bolIncludeInReport Then
                                                     dblAmount += datAdvPayInfo(lngCnt).Item(11)
                                                 End If
                                             End If
@@ -300,7 +299,7 @@ Module Module_IL
             Using cmd As New SqlServerCe.SqlCeCommand(strWhere, cn)
                 cmd.Parameters.AddWithValue("@First", datQuarterFirstDay)
                 cmd.Parameters.AddWithValue("@Last", datQuarterLastDay)
-                ' The Catch is empty, so any error ends the loop silently. The grid and
+                ' Any error ends the loop and its message is shown. The grid and
                 ' decTotalAmount keep whatever was added before it.
                 Try
                     cn.Open()
@@ -328,6 +327,7 @@ Module Module_IL
                                     strEMP_INFO = "EmployeeNum = " & dr.Item("employeenum").ToString
                                     datReportTransaction = dt_report_transaction.Select(strEMP_INFO, "paycodeid")
 
+                                    bolBoardMember = False
                                     If Not IsDBNull(datRow1(0).Item(62)) Then
                                         bolBoardMember = CBool(datRow1(0).Item(62))
                                     End If
@@ -395,7 +395,7 @@ Module Module_IL
                     End Using
 
                 Catch ex As Exception
-
+                    MsgBox(ex.Message)
                 Finally
                     cn.Close()
                 End Try
@@ -410,29 +410,32 @@ Module Module_IL
     Friend Sub OpenForm_IL_Schedule_P()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frmIL_Schedule_P As New IL_Schedule_P
+        Using frmIL_Schedule_P As New IL_Schedule_P
 
-        If frmIL_Schedule_P.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            If frmIL_Schedule_P.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
-        End If
+            End If
+        End Using
     End Sub
     Friend Sub OpenForm_IL_Schedule_P_21()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frmIL_Schedule_P_21 As New IL_Schedule_P_21
+        Using frmIL_Schedule_P_21 As New IL_Schedule_P_21
 
-        If frmIL_Schedule_P_21.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            If frmIL_Schedule_P_21.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
-        End If
+            End If
+        End Using
     End Sub
     Friend Sub OpenForm_IL_Schedule_P_24()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frmIL_Schedule_P_24 As New IL_Schedule_P_24
+        Using frmIL_Schedule_P_24 As New IL_Schedule_P_24
 
-        If frmIL_Schedule_P_24.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            If frmIL_Schedule_P_24.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
-        End If
+            End If
+        End Using
     End Sub
 
 #End Region

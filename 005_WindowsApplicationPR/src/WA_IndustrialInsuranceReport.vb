@@ -78,7 +78,7 @@ Partial Class WA_IndustrialInsuranceReport
                     C1DateEdit2.Value = c1DateEdit1.Value
                     SendKeys.Send("{Tab}")
                     RetrieveInfomation()
-                Else
+                ElseIf IsDate(c1DateEdit1.Text) Then
                     ' The range must stay inside one calendar year; otherwise To is reset to From
                     ' and nothing is reloaded.
                     If DatePart(DateInterval.Year, CDate(c1DateEdit1.Text)) = DatePart(DateInterval.Year, CDate(C1DateEdit2.Text)) Then
@@ -114,7 +114,7 @@ Partial Class WA_IndustrialInsuranceReport
 
         Dim RRate As Single
         Dim TotalHours As Single
-        Dim TotalEmployeeWages As Single
+        Dim TotalEmployeeWages As Decimal
 
         Dim myentities As New MyDatabaseContext(g_strConnectionString)
         ' The data is only read, so change tracking is not needed.
