@@ -1,7 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
-Imports WindowsApplication_PR
-
 ''' <summary>
 ''' The calculation's dates: the Medicare tax of a check worked out on a machine that writes the
 ''' day before the month, and the vacation and sick year of an employee hired on 29 February.
@@ -14,14 +10,14 @@ Public Class Issue53CalculationETests
         Using co As New Company("PA,CA")
             Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
             co.PayGrossToNet(id)
-            Dim before = Thread.CurrentThread.CurrentCulture
-            Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
+            Dim before = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
             Try
                 ' 1.45% of the next check's 1,000, after 1,000 of wages this year subject to Medicare.
                 Assert.Equal(14.5D, CalculateMedicare_Check("2026", id, 1, 1000D))
                 Assert.Equal(1000D, GetMedicareSubjectWagesForEmployee("2026", CStr(id)))
             Finally
-                Thread.CurrentThread.CurrentCulture = before
+                Threading.Thread.CurrentThread.CurrentCulture = before
             End Try
         End Using
     End Sub

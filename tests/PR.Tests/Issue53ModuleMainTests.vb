@@ -1,5 +1,3 @@
-Imports WindowsApplication_PR
-
 ''' <summary>
 ''' Lookups of the payroll program's main module: the duplicate SSN check of the employee screen
 ''' and a state's minimum wage that the entry screens compare the gross with.

@@ -1,7 +1,3 @@
-Imports System.Windows.Forms
-Imports MelneRex.MelneRex
-Imports WindowsApplication_PR
-
 ''' <summary>
 ''' The state modules' employee lists of issue 53: Illinois' UI-3/40 (IL_AddEmployeeSUIInfo).
 ''' </summary>

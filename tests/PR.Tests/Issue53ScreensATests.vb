@@ -8,15 +8,8 @@ Public Class Issue53ScreensATests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Arizona,Arkansas,Illinois")
-    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-
-    ''' <summary>The screens write amounts as the machine's culture does; the figures here are US ones.</summary>
-    Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Threading.Thread.CurrentThread.CurrentCulture = culture
         co.Dispose()
     End Sub
 

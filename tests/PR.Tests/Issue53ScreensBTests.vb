@@ -1,7 +1,3 @@
-Imports System.Windows.Forms
-Imports MelneRex.MelneRex
-Imports WindowsApplication_PR
-
 ''' <summary>
 ''' State returns of issue #53 as the main window's state tab opens them: Kansas' KW-5 with its
 ''' start date cleared, Michigan's UIA 1028 with a rate of three decimals.
@@ -10,15 +6,8 @@ Public Class Issue53ScreensBTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Kansas,Michigan")
-    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-
-    ''' <summary>The screens write amounts as the machine's culture does; the figures here are US ones.</summary>
-    Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Threading.Thread.CurrentThread.CurrentCulture = culture
         co.Dispose()
     End Sub
 

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
-Imports WindowsApplication_PR
-
 ''' <summary>
 ''' Returns opened from the main window's ribbon whose screens printed a wrong figure or failed on
 ''' plain input: Illinois' IL-941 scan line and California's DE 88 dates.
@@ -18,7 +14,7 @@ Public Class Issue53ScreensCTests
 
     ''' <summary>A control or ribbon item of a window, by its name.</summary>
     Private Shared Function Named(Of T)(ByVal owner As Object, ByVal name As String) As T
-        Return DirectCast(owner.GetType.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(owner), T)
+        Return DirectCast(owner.GetType.GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(owner), T)
     End Function
 
     ''' <summary>
@@ -57,7 +53,7 @@ Public Class Issue53ScreensCTests
                                                                     startDate.Value = DBNull.Value
                                                                     endDate.Value = New Date(2024, 6, 30)
                                                                     endDate.Focus()
-                                                                    GetType(C1.Win.C1Input.C1TextBox).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(endDate, {New KeyPressEventArgs(ChrW(13))})
+                                                                    GetType(C1.Win.C1Input.C1TextBox).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(endDate, {New KeyPressEventArgs(ChrW(13))})
                                                                 End Sub)
                                      f.BeginInvoke(Sub() f.Close())
                                  End Sub, Sub() co.Press(co.StateTab, Named(Of C1.Win.C1Ribbon.RibbonItem)(co.Main, "RibbonButton7")))

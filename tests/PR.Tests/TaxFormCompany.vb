@@ -14,8 +14,11 @@ Public Class TaxFormCompany
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "prtax-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly ConnectionString As String
     Public ReadOnly Main As MainFormPR
+    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
+    ''' <summary>The forms write amounts as the machine's culture does; the tests' figures are US ones.</summary>
     Public Sub New(Optional ByVal states As String = "California,New York")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Directory.CreateDirectory(Folder)
         ConnectionString = "Data Source=" & Path.Combine(Folder, "CO1", "MyDatabase.sdf")
         Main = Module_Start.CreateMainForm({"CO1", ConnectionString, "0", Folder & Path.DirectorySeparatorChar, "2030-12-31",
@@ -50,6 +53,7 @@ Public Class TaxFormCompany
         GC.Collect()
         GC.WaitForPendingFinalizers()
         Directory.Delete(Folder, True)
+        Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
     ''' <summary>The main window's ribbon tab of the federal returns and the one of the state returns.</summary>
