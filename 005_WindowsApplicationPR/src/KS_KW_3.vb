@@ -120,14 +120,8 @@ Class KS_KW_3
         TextBox1.Text = GetStateID(g_strState, PR_StateIDType._SWTID)
 
         Dim intEmployeeQty As Integer = 0
-        ' The Single copies keep only about seven significant digits, so the figures shown
-        ' below are taken from the Decimal totals.
-        Dim fltTotalWages As Single = 0
-        Dim fltTaxWithhedl As Single = 0
-        Dim curTotalWages As Decimal = CType(fltTotalWages, Decimal)
+        Dim curTotalWages As Decimal = 0
         Call RetrieveStateW2Information(intEmployeeQty, curTotalWages, curTaxWithhedl, g_Year, g_strState)
-        fltTaxWithhedl = CSng(curTaxWithhedl)
-        fltTotalWages = CSng(curTotalWages)
 
         TextBox6.Text = FormatNumber(curTaxWithhedl, 2)
         TextBox15.Text = intEmployeeQty.ToString
