@@ -229,7 +229,7 @@ Partial Module Module_TaxTables
 
         ' An empty hire date keeps the older table; otherwise the date must parse or this throws.
         If strEmployeeDOH.Length > 0 Then
-            blnNeedOlderTable = CBool(IIf(Date.Parse(strEmployeeDOH) < CDate("12/31/2019"), True, False))
+            blnNeedOlderTable = CBool(IIf(Date.Parse(strEmployeeDOH) < Date.Parse("12/31/2019", System.Globalization.CultureInfo.InvariantCulture), True, False))
         End If
         ' The Step 2 checkbox is tested before the hire date, so it wins even for older hires.
         If blnBoxW4Step2 Then
@@ -267,7 +267,7 @@ Partial Module Module_TaxTables
         ' With no hire date the older table is used; a hire date before the cutoff also selects
         ' it, and the cutoff day itself selects the newer table.
         If strEmployeeDOH.Length > 0 Then
-            blnNeedOlderTable = CBool(IIf(Date.Parse(strEmployeeDOH) < CDate("12/31/2019"), True, False))
+            blnNeedOlderTable = CBool(IIf(Date.Parse(strEmployeeDOH) < Date.Parse("12/31/2019", System.Globalization.CultureInfo.InvariantCulture), True, False))
         End If
         ' Wages are annualized before the bracket lookup and divided back at the end, so 1000 per
         ' period with 52 periods per year is looked up as 52000.
