@@ -9,10 +9,11 @@ Public Class Issue53CalculationETests
     Public Sub MedicareOfACheck_OnADayFirstMachine_IsStillTaken()
         Using co As New Company("PA,CA")
             Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
-            co.PayGrossToNet(id)
             Dim before = Threading.Thread.CurrentThread.CurrentCulture
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
             Try
+                ' The check itself is calculated on the day-first machine too.
+                co.PayGrossToNet(id)
                 ' 1.45% of the next check's 1,000, after 1,000 of wages this year subject to Medicare.
                 Assert.Equal(14.5D, CalculateMedicare_Check("2026", id, 1, 1000D))
                 Assert.Equal(1000D, GetMedicareSubjectWagesForEmployee("2026", CStr(id)))
