@@ -68,8 +68,8 @@ Friend Class PR_EmployerAnnualSUIReport
         Dim strYear As String = ComboBox1.Text
         Dim strState As String = ComboBox2.Text
         ' Bounds are inclusive; choosing 2023 gives 1/1/2023 through 12/31/2023.
-        Dim strStartPeriod As Date = CDate("1/1/" & strYear)
-        Dim strEndPeriod As Date = CDate("12/31/" & strYear)
+        Dim strStartPeriod As Date = Date.Parse("1/1/" & strYear, System.Globalization.CultureInfo.InvariantCulture)
+        Dim strEndPeriod As Date = Date.Parse("12/31/" & strYear, System.Globalization.CultureInfo.InvariantCulture)
         Dim curMEEIncome As Decimal = 0
         Dim curMERIncome As Decimal = 0
 
