@@ -53,8 +53,8 @@ Partial Class PR_EmployerAnnualSWTReport
     Private Sub RetrieveInfomation()
         Dim yearConvert As String = Me.ComboBox1.Text
         Dim StateConvert As String = Me.ComboBox2.Text
-        Dim iFromDate As Date = CDate("01/01/" & yearConvert)
-        Dim iToDate As Date = CDate("12/31/" & yearConvert)
+        Dim iFromDate As Date = Date.Parse("01/01/" & yearConvert, System.Globalization.CultureInfo.InvariantCulture)
+        Dim iToDate As Date = Date.Parse("12/31/" & yearConvert, System.Globalization.CultureInfo.InvariantCulture)
         Dim vPayInfo As Object = Nothing
         Dim tmpPayInfo As Object = Nothing
         ' Setting Rows.Count back to 1 keeps only the header row. It drops the month and subtotal
