@@ -57,10 +57,10 @@ Partial Module Module_PrintChecks
 
         Dim strPayrollNote As String = String.Empty
         Dim strCheckNbr As String = String.Empty
-        ' The month/day/year string is parsed by CDate under the current culture, so it reads as
-        ' the first of December only where that culture puts the month first. The year always
+        ' The month/day/year string is parsed in the invariant culture, so it reads as the first
+        ' of December whatever the machine's culture. The year always
         ' comes from datFirstDay, whatever datLastDay is.
-        Dim datCalendar As Date = CDate("12/1/" & datFirstDay.Year)
+        Dim datCalendar As Date = Date.Parse("12/1/" & datFirstDay.Year, System.Globalization.CultureInfo.InvariantCulture)
         Dim objBitMapSignature As Image = Nothing
         Dim objImageSignature As Image
 
