@@ -230,7 +230,7 @@ Partial Module Module_PrintChecks
             ' The date is built from the year of datFirstDay; for example, a first day of
             ' 3/15/2024 gives 12/31/2024. It goes into the detail and year-to-date query texts
             ' together with datLastDay.
-            dtStartPeriod = CDate("12/31/" & datFirstDay.Year)
+            dtStartPeriod = Date.Parse("12/31/" & datFirstDay.Year, System.Globalization.CultureInfo.InvariantCulture)
             strSql1 = String.Empty
 
             'Check to see if there is only one employee on the report. 
