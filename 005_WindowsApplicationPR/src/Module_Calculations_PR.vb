@@ -13,11 +13,11 @@ Partial Module Module_Calculation
 
         ' This is the lower bound for the PR_Vacation records read below. The hire-based date or
         ' the vacation start accrual date can replace it.
-        Dim datFirstDayOfYear As Date = Date.Parse("1/1/" & datAsOfDate.Year)
+        Dim datFirstDayOfYear As Date = Date.Parse("1/1/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
         Dim datStartDateForCalculation As Date
 
         'BEGIN - Get Start date for calculation
-        datStartDateForCalculation = Date.Parse("01/02/" & datAsOfDate.Year)
+        datStartDateForCalculation = Date.Parse("01/02/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
         'END - Get Start date for calculation
 
         Dim dctx As New MyDatabaseContext(g_strConnectionString)
