@@ -76,10 +76,10 @@ Module Module_DataBaseMaintenance
         ' Same reset as above: only the header rows remain before filling.
         fg.Rows.Count = Utility.g_intOne      ' Remove all existing row
         '-------------------------------------------------------------------------------
-        Dim startDate As Date = Date.Parse("04/01/" + strYear)
-        ' Date.Parse runs outside the Try and uses the current culture. "04/01/" + strYear reads
-        ' as 1 April under month-first settings but 4 January under day-first ones. A non-year
-        ' strYear throws to the caller.
+        Dim startDate As Date = Date.Parse("04/01/" + strYear, System.Globalization.CultureInfo.InvariantCulture)
+        ' Date.Parse runs outside the Try and uses the invariant culture, so "04/01/" + strYear
+        ' reads as 1 April whatever the machine's culture. A non-year strYear throws to the
+        ' caller.
         Dim endDate As Date = startDate.AddYears(1)
         '-------------------------------------------------------------------------------
         Dim employeeToEmployeeID As DataRow()
@@ -167,8 +167,8 @@ Module Module_DataBaseMaintenance
         ' Only the header rows remain before the deduction rows are added.
         fg.Rows.Count = Utility.g_intOne      ' Remove all existing row
         '-------------------------------------------------------------------------------
-        Dim startDate As Date = Date.Parse("04/01/" + strYear)
-        ' Same culture-dependent parsing as the pay list. A bad strYear throws before the Try.
+        Dim startDate As Date = Date.Parse("04/01/" + strYear, System.Globalization.CultureInfo.InvariantCulture)
+        ' Same invariant-culture parsing as the pay list. A bad strYear throws before the Try.
         Dim endDate As Date = startDate.AddYears(1)
         '-------------------------------------------------------------------------------
         Dim employeeToEmployeeID As DataRow()
