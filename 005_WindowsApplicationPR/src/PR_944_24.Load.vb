@@ -220,7 +220,7 @@ Partial Friend Class PR_944_24
                                    Val(Format(decRate5Wages1(intMonth, intDay) * m_dblRate5, "0.00")) + _
                                    Val(Format(decRate5Wages2(intMonth, intDay) * m_dblRate5, "0.00")) + _
                                    Val(Format(decRate3Wages(intMonth, intDay) * m_dblRate3, "0.00"))
-                        datDay = CDate(intMonth.ToString & "/" & intDay.ToString & "/" & g_Year.ToString)
+                        datDay = Date.Parse(intMonth.ToString & "/" & intDay.ToString & "/" & g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         decFWT = GetFederalDeductionAmount(datDay, datDay, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
                         decMonthTotal = decMonthTotal + FormatNumber(decTaxes + decFWT, 2)
                     End If
