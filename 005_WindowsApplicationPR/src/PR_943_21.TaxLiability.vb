@@ -67,9 +67,9 @@ Partial Friend Class PR_943_21
                                              + Val(Format(CDec(dblEmployeeWagesToHiMedTax(intMonth, intDay)) _
                                                  * Utility.g_dblRateAddHiMed, "0.00")))
 
-                        ' CDate reads this string under the current culture, which must take the
-                        ' month first.
-                        dtDateForTaxWork = CDate(intMonth.ToString & "/" & intDay.ToString & "/" & Utility.g_Year.ToString)
+                        ' This month-first string is read in the invariant culture, whatever the
+                        ' machine's culture.
+                        dtDateForTaxWork = Date.Parse(intMonth.ToString & "/" & intDay.ToString & "/" & Utility.g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
 
                         ' The same date is passed as start and end, so withholding covers a single
                         ' day.
