@@ -63,9 +63,9 @@ Partial Class PR_943_25
 
 
                         ' Each part of dblTaxToSS was rounded to cents before summing, so the day
-                        ' can differ by a cent from rounding the sum once. This string is parsed
-                        ' with the current culture and needs month-first dates.
-                        datFirstDay_Temp = CDate(intMonth.ToString & "/" & intDays.ToString & "/" & g_Year.ToString)
+                        ' can differ by a cent from rounding the sum once. This month-first string
+                        ' is parsed in the invariant culture.
+                        datFirstDay_Temp = Date.Parse(intMonth.ToString & "/" & intDays.ToString & "/" & g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         dblTempFederal = GetFederalDeductionAmount(datFirstDay_Temp, datFirstDay_Temp, PR_DeductionDefault._FederalWT, PR_EmployeeType._943)
                         ' Rounded again after adding withholding, so the month sum is built from
                         ' cent amounts.
