@@ -60,7 +60,7 @@ Partial Class PR_943_24
 
                         ' Withholding is fetched for a single day, since the first and last dates
                         ' are the same.
-                        dateDishijem = CDate(n.ToString + "." + i.ToString + "." + g_Year.ToString)
+                        dateDishijem = Date.Parse(n.ToString + "." + i.ToString + "." + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         dblFederalTaxWithHold = GetFederalDeductionAmount(dateDishijem, dateDishijem, PR_DeductionDefault._FederalWT, PR_EmployeeType._943)
                         ' The day's tax is rounded to cents here, so the monthly and yearly sums
                         ' add up rounded days. For example, 100.004 + 20 becomes 120.00.
