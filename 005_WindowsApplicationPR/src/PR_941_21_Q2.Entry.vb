@@ -51,7 +51,7 @@ Partial Class PR_941_21_Q2
 
                     ' The month within the quarter is offset by the quarter, so quarter 2 with i =
                     ' 1 gives month 4 and the text "4/j/year".
-                    dtmTaxPeriod = CDate((i + (3 * (g_Quarter - 1))).ToString & "/" & j.ToString & "/" & g_Year.ToString)
+                    dtmTaxPeriod = Date.Parse((i + (3 * (g_Quarter - 1))).ToString & "/" & j.ToString & "/" & g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
 
                     ' Start and end are the same date, so this is the federal withholding for that
                     ' one day only.
