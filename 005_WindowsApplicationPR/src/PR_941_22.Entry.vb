@@ -110,10 +110,10 @@ Partial Class PR_941_22
                                + Val(Format(arrTips2(Month, intCheck) * m_dblRate3, USshort_DOLLAR_FORMAT)))
                         ' The calendar month is the quarter's month offset by the quarter, so
                         ' quarter 3, month 2 gives month 8. A day with amounts must be a real date
-                        ' in that month; otherwise CDate throws, the catch shows the message, and
+                        ' in that month; otherwise the parse throws, the catch shows the message, and
                         ' no month box or total below is updated.
                         strText = (Month + 3 * (g_Quarter - 1)).ToString & _strMonth & intCheck.ToString & _strSlashYear & g_Year.ToString
-                        datCheckDate = CDate(strText)
+                        datCheckDate = Date.Parse(strText, System.Globalization.CultureInfo.InvariantCulture)
                         MDCDue = GetFederalDeductionAmount(datCheckDate, datCheckDate, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
                         Select Case Month
                             Case 1
