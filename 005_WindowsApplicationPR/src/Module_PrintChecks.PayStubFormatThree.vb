@@ -38,7 +38,7 @@ Partial Module Module_PrintChecks
         ' This is January 1 of the period's start year. History and time-card queries run from
         ' this date to datLastDay, so the totals they return are year-to-date. For example, a
         ' period starting in March reads from January 1 of that same year.
-        datHireDate = CDate("1/1/" & datFirstDay.Year)
+        datHireDate = Date.Parse("1/1/" & datFirstDay.Year, System.Globalization.CultureInfo.InvariantCulture)
 
         ' lngLineSpacing is used as the left margin for X positions. lngFontSize is used as the
         ' current stub's top Y offset, and the actual font sizes are set on the Font objects
