@@ -235,9 +235,9 @@ Partial Module Module_PrintChecks
                     With NewCheck
 
                         dtePayDate = .PayDate
-                        ' The string is always January 1, so it parses the same whichever
-                        ' day/month order the culture uses.
-                        dteQuarterDate = CDate("1/1/" & dtePayDate.Year)
+                        ' The month-first string is parsed in the invariant culture, so it is
+                        ' January 1 whatever the machine's culture.
+                        dteQuarterDate = Date.Parse("1/1/" & dtePayDate.Year, System.Globalization.CultureInfo.InvariantCulture)
 
                     End With
 
