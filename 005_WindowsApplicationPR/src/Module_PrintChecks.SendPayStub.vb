@@ -111,7 +111,7 @@ Partial Module Module_PrintChecks
                 datEnd = objCheckInfo.IDDate
                 ' Year-to-date figures run from January 1 of the check's year through the check
                 ' date.
-                datStart = CDate("01/01/" & datEnd.Year)
+                datStart = Date.Parse("01/01/" & datEnd.Year, System.Globalization.CultureInfo.InvariantCulture)
 
                 ' Text is vertically centered in a 25-point band, and every Y below is measured
                 ' from the top offset of 13.
