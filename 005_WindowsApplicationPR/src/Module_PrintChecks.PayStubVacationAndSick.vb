@@ -10,10 +10,10 @@ Partial Module Module_PrintChecks
     Friend Sub PayStub_VacationAndSickTimeCalculation(ByVal table_Main_CheckRegister As DataTable, ByVal table_PR_PayInformation As DataTable, ByVal table_PR_PayType As DataTable, ByVal table_PR_Vacation As DataTable, ByVal table_PR_Sick As DataTable, ByVal table_PR_EmployeeInfo As DataTable,
                                               ByVal id As String, ByVal datAsOfDate As Date, ByVal employeeID As String, ByRef intVacAvailable As Integer, ByRef intSickAvailable As Integer, ByRef intVacUsed As Integer, ByRef intSickUsed As Integer, ByRef intVacAccumulated As Integer, ByRef intSickAccumulated As Integer)
 
-        ' Day and month are both 1, so the parse gives the same date whichever order the current
-        ' culture uses.
-        Dim datFirstDateForHoursAccrued As DateTime = Date.Parse("1/1/" & datAsOfDate.Year)
-        Dim datFirstDateForHoursUsed As DateTime = Date.Parse("1/1/" & datAsOfDate.Year)
+        ' The month-first text is parsed in the invariant culture, so it gives 1 January whatever
+        ' the machine's culture.
+        Dim datFirstDateForHoursAccrued As DateTime = Date.Parse("1/1/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
+        Dim datFirstDateForHoursUsed As DateTime = Date.Parse("1/1/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
 
         Dim _dataRow_PR_PayInformation() As DataRow
         Dim _dataRow_UserKeyPrefix() As DataRow
