@@ -13,10 +13,10 @@ Partial Module Module_Calculation
         Dim strEmployeeID As String
         strEmployeeID = strEmpID
 
-        ' Day and month are both 1, so the parse gives the same date in month-first and day-first
-        ' cultures.
-        Dim datStartDateOfVacYear As Date = Date.Parse("1/1/" & datAsOfDate.Year)
-        Dim datStartDateOfSickYear As Date = Date.Parse("1/1/" & datAsOfDate.Year)
+        ' The month-first text is parsed in the invariant culture, so it gives 1 January whatever
+        ' the machine's culture.
+        Dim datStartDateOfVacYear As Date = Date.Parse("1/1/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
+        Dim datStartDateOfSickYear As Date = Date.Parse("1/1/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
         Dim datTempDate As Date
 
         Dim intAsOfPayPeriod As Integer = 0 'so that pay period number of the employee as of date
