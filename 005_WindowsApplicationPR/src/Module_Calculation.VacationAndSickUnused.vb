@@ -36,10 +36,10 @@ Partial Module Module_Calculation
 
             Dim intPP As Integer
 
-            ' Day and month are both 1, so the parse gives 1 January whether the culture reads
-            ' month or day first.
-            dat_VacationFrom = Date.Parse("01/01/" & datAsOfDate.Year)
-            dat_SickFrom = Date.Parse("01/01/" & datAsOfDate.Year)
+            ' The month-first text is parsed in the invariant culture, so it gives 1 January
+            ' whatever the machine's culture.
+            dat_VacationFrom = Date.Parse("01/01/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
+            dat_SickFrom = Date.Parse("01/01/" & datAsOfDate.Year, System.Globalization.CultureInfo.InvariantCulture)
 
             intPP = 0
 
