@@ -204,8 +204,8 @@ Partial Class PR_944_26
                            Val(Format(CDec(arrFwtAmt(intMonth, intDay)) * m_dblRate5, "0.00")) + _
                            Val(Format(CDec(arrAdditionalMedTaxAmt(intMonth, intDay)) * m_dblRate3, "0.00")))
 
-                        ' CDate parses this month-day-year text under the current culture.
-                        datTempDate = CDate(intMonth.ToString + "-" + intDay.ToString + "-" + g_Year.ToString)
+                        ' This month-day-year text is parsed in the invariant culture.
+                        datTempDate = Date.Parse(intMonth.ToString + "-" + intDay.ToString + "-" + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
 
                         sglDeductionAmt = GetFederalDeductionAmount(datTempDate, datTempDate, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
 
