@@ -194,7 +194,7 @@ Partial Class PR_941_21
                         ' The month number is (g_Quarter - 1) * 3 + I, so quarter 3 with I = 2
                         ' gives month 8. The text is month/day/year and is built from g_Year and
                         ' g_Quarter, not from the dates passed in.
-                        datPayRollDate = CStr((((Utility.g_Quarter - 1) * 3) + I).ToString + "/" + J.ToString + "/" + Utility.g_Year.ToString)
+                        datPayRollDate = Date.Parse((((Utility.g_Quarter - 1) * 3) + I).ToString + "/" + J.ToString + "/" + Utility.g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         curMedicareAddWages = GetFederalDeductionAmount(datPayRollDate, datPayRollDate, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
 
                         Select Case I
