@@ -54,9 +54,8 @@ Partial Class PR_943_22
                          Val(Format(BP(i, k) * g_dblRateAddHiMed, ""))
 
                         ' This is only reached for days that have values, so those days must be
-                        ' real calendar dates. The string is read month first, so the conversion
-                        ' depends on the current culture reading month/day/year.
-                        Dim datedate As Date = i.ToString() & "/" & k.ToString & "/" & g_Year.ToString
+                        ' real calendar dates. The string is read month first in any culture.
+                        Dim datedate As Date = Date.Parse(i.ToString() & "/" & k.ToString & "/" & g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         FederalAmount = GetFederalDeductionAmount(datedate, datedate, PR_DeductionDefault._FederalWT, PR_EmployeeType._943)
 
                         ' The day is rounded to cents before being added to the month, so a month
