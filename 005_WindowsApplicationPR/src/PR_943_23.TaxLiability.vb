@@ -53,7 +53,7 @@ Partial Class PR_943_23
                                     Val(Format(AddHiMed(intMonth, intDay) * g_dblRateAddHiMed, "0.00")))
                     ' Built as month/day/year text and converted to Date; a string that is not a
                     ' valid date throws, and the Catch below stops all remaining filling.
-                    datSearch = intMonth.ToString + "/" + intDay.ToString + "/" + g_Year.ToString
+                    datSearch = Date.Parse(intMonth.ToString + "/" + intDay.ToString + "/" + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                     ' Passing the same date as start and end limits the withholding to that one
                     ' day.
                     dblFederalWT = GetFederalDeductionAmount(datSearch, datSearch, PR_DeductionDefault._FederalWT, PR_EmployeeType._943)
