@@ -207,7 +207,7 @@ Partial Class PR_944_21
                             Val(Format(pvMedWages(i, j) * m_dblRate5, FORMAT_ROUND_2)) +
                             Val(Format(pvTemp(i, j) * m_dblRate3, FORMAT_ROUND_2))
 
-                        dateTemp = i.ToString & "/" & j.ToString & "/" & g_Year.ToString
+                        dateTemp = Date.Parse(i.ToString & "/" & j.ToString & "/" & g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         decFWT = GetFederalDeductionAmount(dateTemp, dateTemp, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
                         pvDay = pvDay + FormatNumber(tempSS + decFWT, 2)
                     End If
