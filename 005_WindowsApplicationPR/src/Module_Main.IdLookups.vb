@@ -29,7 +29,7 @@ Partial Module Module_Main
 
             Return Result
         Catch ex As Exception
-            Return String.Empty
+            Return 0
         End Try
     End Function
 
@@ -54,13 +54,13 @@ Partial Module Module_Main
 
     ''' <summary>
     ''' Returns one more than the largest all-numeric EmpID, so codes "7", "12" and "A3" give 13.
-    ''' Non-numeric codes are skipped, and an empty table gives 1.
+    ''' Codes that are not whole numbers are skipped, and an empty table gives 1.
     ''' </summary>
     Friend Function GetNewEmployeeID() As Long
         Dim myDB As New MyDatabaseContext(g_strConnectionString)
         myDB.ObjectTrackingEnabled = False
-        Dim Max As Integer = 0
-        Dim Current As Integer = 0
+        Dim Max As Long = 0
+        Dim Current As Long = 0
 
         ' Any failure part-way still returns one more than the largest value read so far.
         Try
@@ -72,8 +72,7 @@ Partial Module Module_Main
 
             If rec IsNot Nothing Then
                 For Each lp In rec
-                    If IsNumeric(lp.EmpID) Then
-                        Current = Integer.Parse(lp.EmpID)
+                    If IsNumeric(lp.EmpID) AndAlso Long.TryParse(lp.EmpID, Current) Then
 
                         If Current > Max Then
                             Max = Current
@@ -115,7 +114,7 @@ Partial Module Module_Main
 
             Return Result
         Catch ex As Exception
-            Return String.Empty
+            Return 0
         End Try
     End Function
 
@@ -134,7 +133,7 @@ Partial Module Module_Main
 
             Return Result
         Catch ex As Exception
-            Return String.Empty
+            Return 0
         End Try
     End Function
 
