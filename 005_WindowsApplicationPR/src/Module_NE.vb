@@ -120,6 +120,7 @@ Module Module_NE
 
                                     strSelect = "Badge = " + dr("BadgeNumber").ToString
                                     drWBCode = dtQtr.Select(strSelect, "")
+                                    bPayoff = False
                                     If Not IsDBNull(drEmp(0)(62)) Then
                                         bPayoff = drEmp(0)(62)
                                     End If
