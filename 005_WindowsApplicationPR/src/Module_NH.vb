@@ -108,9 +108,9 @@ Module Module_NH
                     If lst_Pre_Employees.Count = 0 Then
                         qry_Emps_PayInfo = (From pay In lst_Pay_Employees Where pay.empID.Equals(lngEmpID)).ToList()
                     Else
-                        ' Both queries select the same fields in the same order, which lets Union
+                        ' Both queries select the same fields in the same order, which lets Concat
                         ' combine them. The combined list is then cut down to this employee.
-                        qry_Emps_PayInfo = (From pay In (From payEmp In lst_Pay_Employees Where payEmp.empID.Equals(lngEmpID)).Union(lst_Pre_Employees) _
+                        qry_Emps_PayInfo = (From pay In (From payEmp In lst_Pay_Employees Where payEmp.empID.Equals(lngEmpID)).Concat(lst_Pre_Employees) _
                                             Order By pay.CheckDate _
                                             Where pay.empID.Equals(lngID)).ToList()
                     End If
@@ -153,7 +153,10 @@ Module Module_NH
                 Next
             Next
         Catch ex As Exception
+            AMEMessageBoxShow(0, ex.Message)
 
+        Finally
+            _dbDataContext.Dispose()
         End Try
     End Sub
 End Module
