@@ -40,6 +40,7 @@ Module Module_NY
                 dataContext.ExecuteCommand("Update PR_DeductionInformation set stateCode = 'NY' where SUBSTRING(taxcode,1,2) = 'NY'")
             End Using
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
 
         End Try
@@ -83,7 +84,8 @@ Module Module_NY
 
         Catch ex As Exception
             MsgBox(ex.Message)
-
+        Finally
+            dataContext.Dispose()
         End Try
 
     End Sub
