@@ -10,7 +10,8 @@ Module Module_OH
     ''' <summary>
     ''' Sets the column named by strAddCode to zero on every PR_DeductionInformation row whose
     ''' PostId equals lnId. strAddCode is placed straight into the SET clause, so it must be a
-    ''' column name of that table. Any error is caught and dropped, and the caller gets no signal.
+    ''' column name of that table. Any error is shown to the user; the caller's loop, which drops
+    ''' its own errors, goes on with the next check.
     ''' </summary>
     Friend Sub UpdateAddCodeAfterEditCheck(ByVal lnId As Long, ByVal strAddCode As String)
         Try
@@ -22,6 +23,7 @@ Module Module_OH
                                       Constants.cPostId & Constants.cEqual & lnId)
             End Using
         Catch ex As Exception
+            AMEMessageBoxShow(0, ex.Message)
         Finally
 
         End Try
@@ -36,7 +38,7 @@ Module Module_OH
     Friend Sub UpdateStateCodeOH()
         Try
             ' Both statements run on one context. If the first throws, the second never runs, and
-            ' the empty Catch hides the failure.
+            ' the Catch passes the failure on to the caller.
             Using dbMyDB As New MyDatabaseContext(g_strConnectionString)
                 dbMyDB.ExecuteCommand(Constants.cUpdate & Constants.TableName.PR_PayInformation & Constants.vbCrLf &
                                       Constants.cSet & Constants.vbCrLf &
@@ -56,7 +58,7 @@ Module Module_OH
                                       Constants.Field.PR_PayInformation.SocialSecurityAmount & Constants.cEqual & Constants.Zero & Constants.vbCrLf &
                                       Constants.cWhere & Constants.vbCrLf &
                                       Constants.Field.PR_PayInformation.AddCode_MoneyCode & Constants.cEqual & Constants.cQuote & "OH" & Constants.cQuote & Constants.vbCrLf &
-                                  Constants.cWhere & Constants.cExists & Constants.cOpen_Parenthesis & Constants.vbCrLf &
+                                  Constants.cAnd & Constants.cNot & Constants.cExists & Constants.cOpen_Parenthesis & Constants.vbCrLf &
                                       Constants.cSelect & Constants.FieldName.IdValue & Constants.cComma & Constants.Field.PR_PayInformation.StateCode & Constants.cComma &
                                       Constants.Field.PR_PayInformation.StateAmount &
                                       Constants.cFrom & Constants.TableName.PR_PayInformation & Constants.vbCrLf &
@@ -65,6 +67,7 @@ Module Module_OH
                                       Constants.vbCrLf & Constants.cClose_Parenthesis)
             End Using
         Catch ex As Exception
+            Throw
         Finally
 
         End Try
@@ -136,11 +139,11 @@ Module Module_OH
                             ' A PayType that evaluates True sends the line to PR_PayType flags.
                             ' Otherwise its flags come from PR_PreTaxDeduction.
                             If arrayEmployeePayInfo(kdx).PayType Then
-                                strPayType = arrayEmployeePayInfo(kdx).PayType
+                                strPayType = arrayEmployeePayInfo(kdx).IdDescription
                                 arrayPayType = (From pt In arrayPayTypes
                                                 Where pt.IdDescription = strPayType).ToList
-                                ' Index 0 throws when no type matches. The outer Catch then ends
-                                ' the whole pass and leaves partial totals in the ByRef arguments.
+                                ' Index 0 throws when no type matches. The outer Catch then shows
+                                ' the error and leaves partial totals in the ByRef arguments.
                                 If arrayPR_DeductionInformation(inx).EmployeeFWT And
                                        arrayPayType(0).FWT Then
                                     dblFederalWages += arrayEmployeePayInfo(kdx).TotalAmount
@@ -159,7 +162,7 @@ Module Module_OH
                                     End If
                                 End If
                             Else
-                                strPayType = arrayEmployeePayInfo(kdx).PayType
+                                strPayType = arrayEmployeePayInfo(kdx).IdDescription
                                 arrayPayType = (From d In arrayPreTaxDeduction
                                                 Where d.IdDescription = strPayType).ToList
                                 ' For entries with IdDescription 2, the amount is added when the
@@ -209,6 +212,7 @@ Module Module_OH
                 Next inx
             End If
         Catch ex As Exception
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 #End Region
@@ -262,7 +266,8 @@ Module Module_OH
             ' The total is rounded to two places again before it is returned.
             Retrieve_From_W_2_OH_SDT_Infomation = FormatNumber(lnOhioSDT, 2)
         Catch ex As Exception
-            ' Any error returns 0, not the partial sum.
+            ' Any error is shown to the user and returns 0, not the partial sum.
+            AMEMessageBoxShow(0, ex.Message)
             Retrieve_From_W_2_OH_SDT_Infomation = 0
         End Try
     End Function
