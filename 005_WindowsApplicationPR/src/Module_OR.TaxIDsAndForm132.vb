@@ -115,8 +115,8 @@ Partial Module Module_OR
 
         Using conn As New SqlCeConnection(g_strConnectionString)
             Using cmd As New SqlCeCommand(strSQL, conn)
-                ' Any exception ends the read loop with no message. Rows added before the failure
-                ' stay in the grid.
+                ' Any exception ends the read loop and is shown to the user. Rows added before the
+                ' failure stay in the grid.
                 Try
                     conn.Open()
                     Using reader As SqlCeDataReader = cmd.ExecuteReader()
@@ -140,6 +140,7 @@ Partial Module Module_OR
                                     strFilter = "" & reader("").ToString()
                                     drPaychecks = dtPaychecks.Select(strFilter, "")
 
+                                    bEmployeeOverride = False
                                     If Not IsDBNull(drEmployees(0)(62)) Then bEmployeeOverride = CBool(drEmployees(0)(62))
 
                                     For iIndex = 0 To drPaychecks.GetUpperBound(0)
@@ -201,6 +202,7 @@ Partial Module Module_OR
                         End While
                     End Using
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                 Finally
                     conn.Close()
                 End Try
