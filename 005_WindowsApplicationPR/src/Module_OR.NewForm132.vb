@@ -113,8 +113,8 @@ Partial Module Module_OR
             Try
                 ole_dbAccessConnection.Open()
 
-                ' Any exception from here through the loop is caught and not rethrown. The loop
-                ' stops, and the grid keeps the rows already added.
+                ' Any exception from here through the loop is shown to the user. The loop stops,
+                ' and the grid keeps the rows already added.
                 Try
                     ole_dbAccessDataReader = ole_dbAccessCommand.ExecuteReader
                     Try
@@ -127,11 +127,9 @@ Partial Module Module_OR
                             rows_EmployeeNumbern = tbl_EmploymentHistoryDetails.Select(str_EmployeeNumber)
 
                             If rows_EmployeeNumbern.Length <> 0 Then
-                                ' The employment history table is sorted by name, newest
-                                ' DateStarted first, so row 0 is the employee's most recently
-                                ' started record across all history, not only records overlapping
-                                ' the quarter. Only that record's state decides whether the
-                                ' employee is reported.
+                                ' The employment history holds one row per employee, so row 0 is
+                                ' the employee's own record. Only that record's state decides
+                                ' whether the employee is reported.
                                 If rows_EmployeeNumbern(0).Item("StateAbbreviation") = str_State Then
 
                                     ' Totals are reset for each history record read, so nothing
@@ -152,6 +150,7 @@ Partial Module Module_OR
 
                                     str_EmployeeNumber = "EmployeeNumber = " & ole_dbAccessDataReader.Item("EmployeeNumber").ToString
                                     rows_EmployeeDetails = tbl_EmployeeDetails.Select(str_EmployeeNumber, "[EmployeeNumber]")
+                                    bol_HasMaleEmployee = False
                                     If IsDBNull(rows_EmployeeNumbern(0).Item("Male")) = False Then
                                         bol_HasMaleEmployee = rows_EmployeeNumbern(0).Item("Male")
                                     End If
@@ -268,6 +267,7 @@ Partial Module Module_OR
                         End If
                     End Try
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                 Finally
                     ole_dbAccessConnection.Close()
                 End Try
