@@ -38,7 +38,7 @@ Partial Module Module_OR
         ' to that one employee.
         If lngEmployeeID = 0 Then
             strSQL = "SELECT  Main_PayCheckID, EmployeeID, ShiftDate, ShiftReason, Abs(HoursWorked), " & _
-                    "ImportREG " & _
+                    "ImportREG, ShiftCategory, HoursREG, HoursOT, HoursDT " & _
                       "FROM [Input_DeductionRegister]  " & _
                      "left outer join [PR_DeductionInformation]  " & _
                         "on PR_DeductionInformation.Id = InputDed_DedID  " & _
@@ -50,7 +50,7 @@ Partial Module Module_OR
                    "' order by EmployeeID, ShiftDate"
         Else
             strSQL = "SELECT  Main_PayCheckID, EmployeeID, ShiftDate, ShiftReason, Abs(HoursWorked), " & _
-                    "ImportREG " & _
+                    "ImportREG, ShiftCategory, HoursREG, HoursOT, HoursDT " & _
                       "FROM [Input_DeductionRegister]  " & _
                      "left outer join [PR_DeductionInformation]  " & _
                         "on PR_DeductionInformation.Id = InputDed_DedID  " & _
@@ -86,7 +86,7 @@ Partial Module Module_OR
                                         strFilter = "IDSIMS = " & rdr.Item("ShiftReason")
                                         drSIMS = dtSIMS.Select(strFilter)
 
-                                        If drSIMS(0).Item(6) Then
+                                        If drSIMS.Length() <> 0 AndAlso drSIMS(0).Item(6) Then
                                             Select Case rdr.Item("ShiftCategory")
                                                 Case 2, 3, 4
                                                     ' Skips this row's hours. The label must stay
