@@ -52,7 +52,7 @@ Module Module_PayrollDatabaseUpdate
     Friend Function GetAmeVersion() As Decimal
         ' Returns the AME Version form the Main_SystemInfo table.
         Dim dblAmeVersion As Decimal = 0
-        Dim Gdb = New MyDatabaseContext(g_strConnectionString)
+        Using Gdb = New MyDatabaseContext(g_strConnectionString)
         Gdb.ObjectTrackingEnabled = False
         Dim mysysinfo = (From mysysinfo1 In Gdb.Main_SystemInfo
         Where mysysinfo1.Id = 1
@@ -62,6 +62,7 @@ Module Module_PayrollDatabaseUpdate
             ' exists. FormatNumber rounds to two places, e.g. 3.149 becomes 3.15.
             If mysysinfo.AmeVersion Then dblAmeVersion = FormatNumber(mysysinfo.AmeVersion, 2)
         End If
+        End Using
 
         Return dblAmeVersion
     End Function
@@ -159,7 +160,7 @@ Module Module_PayrollDatabaseUpdate
             End Using
         ElseIf dt_PR_EmployeePersonnel.Rows.Count = 71 Then
             Using Gdb = New MyDatabaseContext(g_strConnectionString)
-                Gdb.ExecuteCommand("ALTER TABLE PR_EmployeePersonnel ADD ReportDependentCare BIT")
+                If dt_PR_EmployeePersonnel.Select("COLUMN_NAME = 'ReportDependentCare'").Length = 0 Then Gdb.ExecuteCommand("ALTER TABLE PR_EmployeePersonnel ADD ReportDependentCare BIT")
                 UpdateEmployeeTableWithIntegerID()
             End Using
         ElseIf dt_PR_EmployeePersonnel.Rows.Count = 72 Then
@@ -257,12 +258,12 @@ Module Module_PayrollDatabaseUpdate
             Dim strSelectCmd As String = "Id,Description"
             Dim dt_MiscDeduc As DataTable = QueryDatabaseForTable("PR_DeductionInformation", strSelectCmd)
 
-            ' Only the first row is checked, and when it matches every row's Description is
-            ' overwritten. An empty table makes Rows(0) throw, which is caught, so nothing
+            ' Only the first row is checked, and when it matches every row described "Misc." is
+            ' renamed. An empty table makes Rows(0) throw, which is caught, so nothing
             ' changes.
             If dt_MiscDeduc.Rows(0)("Description") = "Misc." Then
                 Using Gdb = New MyDatabaseContext(g_strConnectionString)
-                    Gdb.ExecuteCommand("UPDATE PR_DeductionInformation SET Description = 'MiscDeduction'")
+                    Gdb.ExecuteCommand("UPDATE PR_DeductionInformation SET Description = 'MiscDeduction' WHERE Description = 'Misc.'")
                 End Using
             End If
         Catch ex As Exception
@@ -303,9 +304,10 @@ Module Module_PayrollDatabaseUpdate
 
                             UpdateLocalIDForEmployeeInformation(lnIDForEmp, lnNewLocalID)
                             UpdateLocalIDForPayInformation(lnIDForEmp, lnNewLocalID)
+                            UpdateLocalIDForDeductionInformation(lnIDForEmp, lnNewLocalID)
                             UpdateLocalIDForLocalityRateInformation(lnIDForEmp, lnNewLocalID)
-                            ' The delete comes after the three repoints so no employee, pay or
-                            ' rate row is left pointing at a removed Id. Each helper catches its
+                            ' The delete comes after the four repoints so no employee, pay,
+                            ' deduction or rate row is left pointing at a removed Id. Each helper catches its
                             ' own errors, so the delete still runs if a repoint fails.
                             DeleteLocalIDForLocalityCode(lnIDForEmp)
 
