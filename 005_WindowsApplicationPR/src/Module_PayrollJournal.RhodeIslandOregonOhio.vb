@@ -125,7 +125,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(9, 0).Text = "1. Dept of Labor & Training SUI due " & dblSUIRate & "% of $"
         subjtable3.Cells(9, 2).Text = FormatNumber(dblSUISubjectWages * dblSUIRate / 100, 2).ToString
 
-        subjtable3.Cells(10, 0).Text = "2. Job Development Assessment due " & dblSAUXRate1 & "% of $" & FormatNumber(dblSUISubjectWages * dblSAUXRate1, 2).ToString & " (Total Workers Covered By Agreement)"
+        subjtable3.Cells(10, 0).Text = "2. Job Development Assessment due " & dblSAUXRate1 & "% of $" & FormatNumber(dblSUISubjectWages * dblSAUXRate1 / 100, 2).ToString & " (Total Workers Covered By Agreement)"
         subjtable3.Rows(10).Style.FontItalic = True
 
         subjtable3.Cells(11, 0).Text = "3. Total due (line 1 + Line 2)"
