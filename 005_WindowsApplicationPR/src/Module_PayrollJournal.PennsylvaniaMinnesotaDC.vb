@@ -43,7 +43,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(3, 0).Text = "3. AMOUNTS PAID:"
         subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
 
-        subjtable3.Cells(4, 0).Text = "4. "
+        subjtable3.Cells(4, 0).Text = "4. BALANCE DUE:"
         ' Parses the rounded text of rows 1 and 3 rather than the raw values, so the balance
         ' matches the printed figures to the cent. The text must be in the current culture's
         ' number format for Double.Parse to read it.

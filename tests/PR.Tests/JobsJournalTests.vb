@@ -63,7 +63,7 @@ Public Class JobsJournalTests
         Dim report = Journal(True)
         Assert.Contains("1. TOTAL WITHHELD: |  | 30.70", report)
         Assert.Contains("3. AMOUNTS PAID: |  | 20.00", report)
-        Assert.Contains("4.  |  | 10.70", report)
+        Assert.Contains("4. BALANCE DUE: |  | 10.70", report)
         ' 3 percent of the 1,000.00 subject to the state's unemployment tax, nothing paid on it yet.
         Assert.Contains("% BUT NOT LESS THAN .06% |  | 30.00", report)
         Assert.Contains("TOTAL PA BALANCE DUE: (L4 + L9) |  | 40.70", report)
