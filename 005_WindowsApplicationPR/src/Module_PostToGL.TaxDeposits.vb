@@ -12,7 +12,7 @@ Partial Module Module_PostToGL
     Friend Sub RetrieveTaxDepositsInformation(ByRef c1FGrid As C1FlexGrid, ByVal datBeginDate As Date, ByVal datEndDate As Date)
 
         Try
-            Dim database As New MyDatabaseContext(g_strConnectionString)
+            Using database As New MyDatabaseContext(g_strConnectionString)
             Dim l_intCounter As Integer = 0
             Dim l_intRowNo As Integer = 0
             Dim l_strPayableSpecificationAccountNumber As String = String.Empty
@@ -118,6 +118,7 @@ Partial Module Module_PostToGL
                 Next
 
             End If
+            End Using
         Catch ex As Exception
         End Try
     End Sub
