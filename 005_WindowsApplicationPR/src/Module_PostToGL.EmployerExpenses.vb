@@ -5,8 +5,8 @@ Partial Module Module_PostToGL
 
     ''' <summary>
     ''' Appends one ledger row per employer expense with a nonzero basis: column 1 debit account, 2
-    ''' credit account, 3 description, 6 amount, 7 zero. Any exception ends the method, and rows
-    ''' already added stay in the grid.
+    ''' credit account, 3 description, 6 amount, 7 zero. Any exception ends the method with a
+    ''' message, and rows already added stay in the grid.
     ''' </summary>
     Friend Sub RetrieveEmployerExpenses(ByRef c1FGrid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal datBeginDate As Date,
                                         ByVal datEndDate As Date, ByVal strState As String)
@@ -186,7 +186,7 @@ Partial Module Module_PostToGL
 
 
         Catch ex As Exception
-
+            MsgBox("Unable to retrieve employer expenses. Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
