@@ -5,7 +5,8 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_PostToGL
 
     ''' <summary>
-    ''' Totals wages subject to each tax on unposted regular checks dated in the range and writes
+    ''' Totals wages subject to each tax on regular checks dated in the range (only unposted ones
+    ''' when blnCalculate is True, posted and unposted otherwise) and writes
     ''' them to htSubjectWages under keys 0 to 10. Key 0 holds a String; keys 1 to 10 hold Decimals.
     ''' Keys are added with Add, so the table passed in must not already hold them. If it does, or
     ''' if anything else fails, the caller gets an empty table.
@@ -51,14 +52,14 @@ Partial Module Module_PostToGL
         Try
 
             Dim q = From ci In db.Main_CheckRegister _
-                    Where ci.GLPosted = 0 AndAlso (CDate(ci.CheckDate) >= datFirstDay And CDate(ci.CheckDate) <= datLastDay) AndAlso ci.CheckType.Equals(2) _
+                    Where (ci.GLPosted = 0 OrElse Not blnCalculate) AndAlso (CDate(ci.CheckDate) >= datFirstDay And CDate(ci.CheckDate) <= datLastDay) AndAlso ci.CheckType.Equals(2) _
                     Group By ci.IdEmployee Into Group _
                     Select IdEmployee, CheckGroup = Group
 
             Dim q1 = From p In db.PR_PayInformation _
                      Join pt In db.PR_PayType On p.IdDescription Equals pt.IdDescription _
                      Where (CDate(p.Main_CheckRegister.CheckDate) >= datFirstDay And CDate(p.Main_CheckRegister.CheckDate) <= datLastDay) _
-                     AndAlso p.Main_CheckRegister.GLPosted = 0 _
+                     AndAlso (p.Main_CheckRegister.GLPosted = 0 OrElse Not blnCalculate) _
                      AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                      Select p.PostID,
                             p.TotalAmount,
@@ -77,7 +78,7 @@ Partial Module Module_PostToGL
             Dim q2 = From p In db.PR_PayInformation _
                      Join pt In db.PR_PreTaxDeduction On p.IdDescription Equals pt.IdDescription _
                      Where (CDate(p.Main_CheckRegister.CheckDate) >= datFirstDay And CDate(p.Main_CheckRegister.CheckDate) <= datLastDay) _
-                     AndAlso p.Main_CheckRegister.GLPosted = 0 _
+                     AndAlso (p.Main_CheckRegister.GLPosted = 0 OrElse Not blnCalculate) _
                      AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                      Select p.PostID,
                             p.TotalAmount,
@@ -218,13 +219,13 @@ Partial Module Module_PostToGL
 
                                 If cf.PR_EmployeeInfo.EmpType = EEmployeeType.EEmpInHouse Then
 
-                                    ' For TaxMethod 2 the employer amounts follow the same
-                                    ' reversed flag logic as the wage totals above.
-                                    If Not cf.PR_EmployeeInfo.FICA Then
+                                    ' For in-house employees the employer amounts follow the
+                                    ' employee's own flags, which are not reversed.
+                                    If cf.PR_EmployeeInfo.FICA Then
                                         decBeforeEFICA += c2.EFICA
                                     End If
 
-                                    If Not cf.PR_EmployeeInfo.MED Then
+                                    If cf.PR_EmployeeInfo.MED Then
                                         decBeforeEMED += c2.EMED
                                     End If
 
@@ -378,6 +379,8 @@ Partial Module Module_PostToGL
             ' one. Any keys already added to the old table are no longer visible through this
             ' reference.
             htSubjectWages = sm
+        Finally
+            db.Dispose()
         End Try
 
 
