@@ -14,7 +14,7 @@ Partial Module Module_PostToGL
     ''' </summary>
     Friend Sub UpdateTable(ByVal dt As DataTable, ByVal strTableName As String)
         Dim pConnString As New SqlServerCe.SqlCeConnection(g_strConnectionString)
-        Dim pBulkCopy As ErikEJ.SqlCe.SqlCeBulkCopy
+        Dim pBulkCopy As ErikEJ.SqlCe.SqlCeBulkCopy = Nothing
         Try
             pBulkCopy = New ErikEJ.SqlCe.SqlCeBulkCopy(pConnString)
             pBulkCopy.DestinationTableName = strTableName
@@ -26,6 +26,7 @@ Partial Module Module_PostToGL
             pBulkCopy.Close()
             pConnString.Close()
         Finally
+            If Not pBulkCopy Is Nothing Then pBulkCopy.Close()
             If Not pConnString Is Nothing Then
                 ' Runs even when the write throws, so the connection is released after a failure.
                 CType(pConnString, IDisposable).Dispose()
