@@ -42,7 +42,7 @@ Partial Module Module_PrintChecks
                                     total += Rows_DeductionInformation(j)(0)
                                 End If
                                 YTDtotals += Rows_DeductionInformation(j)(0)
-                            ElseIf CDate(dateDedDate.ToShortDateString) = datAsOfDate And id >= Rows_DeductionInformation(j)("PostID").ToString Then
+                            ElseIf CDate(dateDedDate.ToShortDateString) = datAsOfDate And CDbl(id) >= CDbl(Rows_DeductionInformation(j)("PostID")) Then
                                 If id = Rows_DeductionInformation(j)(1).ToString Then
                                     total += Rows_DeductionInformation(j)(0)
                                 End If
@@ -63,7 +63,7 @@ Partial Module Module_PrintChecks
 
     Private Function GetTaxDepositInformation(ByRef strData As List(Of Module_PayrollStructures.CheckTaxDepositInformationStruct), id As String) As Boolean
         Try
-            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
             Dim GetTaxInformation = (From taxInfo In db.PR_TaxInformation Where taxInfo.PostID = CDbl(id) Select taxInfo)
 
             ' The query result is never Nothing, so a posting with no tax rows still returns True
@@ -75,6 +75,7 @@ Partial Module Module_PrintChecks
                 Return True
             End If
             Return False
+            End Using
         Catch ex As Exception
             Return False
         End Try
