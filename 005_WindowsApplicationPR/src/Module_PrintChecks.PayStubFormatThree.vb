@@ -81,6 +81,11 @@ Partial Module Module_PrintChecks
             C1PdfDocument1.DrawImage(oImage, C1PdfDocument1.PageRectangle)
         End If
 
+        Dim objFonta As Font = Nothing
+        Dim objFontb As Font = Nothing
+        Dim objFontc As Font = Nothing
+        Dim objFontd As Font = Nothing
+
         Try
             Dim rsPayInfo As DataTable
             Dim rsDedInfo As DataTable
@@ -96,10 +101,6 @@ Partial Module Module_PrintChecks
             Dim rsSickAccrualSchedule As DataTable
             Dim rsSickLimitSchedule As DataTable
 
-            Dim objFonta As Font
-            Dim objFontb As Font
-            Dim objFontc As Font
-            Dim objFontd As Font
             Dim strNameCheck As String
 
             'Print this format only if multiple checks per page
@@ -251,12 +252,12 @@ Partial Module Module_PrintChecks
                             PageRectangleF.X = 105
                             PageRectangleF.Y = lngFontSize + 30
 
-                            ' Grid column 6 overrides the printed name. When it is blank, the
-                            ' direct-deposit row must exist, because fldMatchCode is read from its
-                            ' first row.
+                            ' Grid column 6 overrides the printed name. When it is blank,
+                            ' fldMatchCode is read from the first direct-deposit row, if one
+                            ' exists.
                             If C1FlexGrid1(intCounter, 6).ToString.Trim.Length > 0 Then
                                 C1PdfDocument1.DrawString(C1FlexGrid1(intCounter, 6).ToString, objFonta, Brushes.Black, PageRectangleF, objFormat)
-                            Else
+                            ElseIf rsEmployeeDirectDepositRow.Length Then
                                 C1PdfDocument1.DrawString(rsEmployeeDirectDepositRow(0).Item("fldMatchCode").ToString & "", objFonta, Brushes.Black, PageRectangleF, objFormat)
                             End If
 
@@ -511,6 +512,10 @@ Partial Module Module_PrintChecks
             ' This runs after StartAndWaitProcess returns, so the viewer has had the file. It also
             ' runs after an exception, so no PDF is left in the database folder.
             If System.IO.File.Exists(strFileName) Then My.Computer.FileSystem.DeleteFile(strFileName)
+            If objFonta IsNot Nothing Then objFonta.Dispose()
+            If objFontb IsNot Nothing Then objFontb.Dispose()
+            If objFontc IsNot Nothing Then objFontc.Dispose()
+            If objFontd IsNot Nothing Then objFontd.Dispose()
         End Try
 
     End Sub
