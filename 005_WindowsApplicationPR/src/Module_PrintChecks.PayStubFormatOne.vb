@@ -162,6 +162,7 @@ Partial Module Module_PrintChecks
 
                         strFilter = "CH_EmployeeID" & " = " & rowEmployees(0).Item("CH_EmployeeID")
                         rowChecks = dtChecks.Select(strFilter)
+                        If rowChecks.Length = 0 Then Continue For
 
                         strFilter = "TC_EmployeeID" & " = " & bp_EmployeeID
                         rowTimeCard = dtTimeCards.Select(strFilter)
@@ -175,6 +176,8 @@ Partial Module Module_PrintChecks
                                     Dim s1 As Stream = Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strCheckLogoPath)
                                     imgCheckLogo = Image.FromStream(s1)
                                     C1PdfDocument1.DrawImage(imgCheckLogo, C1PdfDocument1.PageRectangle)
+                                    imgCheckLogo.Dispose()
+                                    s1.Dispose()
                                 End If
                             End If
 
@@ -198,7 +201,7 @@ Partial Module Module_PrintChecks
                             ' A non-blank grid column 6 takes the place of the time card address.
                             If C1FlexGrid1(lngX, 6).ToString.Trim.Length > 0 Then
                                 C1PdfDocument1.DrawString(C1FlexGrid1(lngX, 6).ToString, ft, Brushes.Black, r, sf)
-                            Else
+                            ElseIf Not rowTimeCard.Length = 0 Then
                                 'print employee address if initiated from grid
                                 C1PdfDocument1.DrawString(rowTimeCard(0).Item("TC_Address1").ToString & "", ft, Brushes.Black, r, sf)
                             End If
@@ -333,7 +336,7 @@ Partial Module Module_PrintChecks
                             If blnPrintPTO = True Then
                                 C1PdfDocument1.DrawString("Vac", ft9pt, Brushes.Black, r, sf)
                             Else
-                                C1PdfDocument1.DrawString("Sck", ft9pt, Brushes.Black, r, sf)
+                                C1PdfDocument1.DrawString("Vac", ft9pt, Brushes.Black, r, sf)
                             End If
                             r.X = lngLeftMargin + lngSecondColumn
                             C1PdfDocument1.DrawString(ConvertMinutesToHours(lngBP_PreviousVacationTaken, False), ft9pt, Brushes.Black, r, sf)
@@ -409,6 +412,11 @@ Partial Module Module_PrintChecks
             Next
 
             C1PdfDocument1.Save(strTestReverseChecksFileName)
+            ft.Dispose()
+            ft9pt.Dispose()
+            bf.Dispose()
+            itFont.Dispose()
+            sf.Dispose()
             Call StartAndWaitProcess(strTestReverseChecksFileName)
         Catch ex As Exception
             ' Any error abandons the whole document, so nothing is saved or opened for the checks
