@@ -125,9 +125,12 @@ Partial Module Module_PrintChecks
 
                         ' The time of day is dropped, so a check dated on the as-of day is not
                         ' earlier and counts only when it is the check being printed (its
-                        ' UserKeyPrefix equals id).
-                        If (CDate(CDate(_dataRow_UserKeyPrefix(index)("PayDate")).ToShortDateString()) < _
-                            datAsOfDate) Or id = _dataRow_UserKeyPrefix(index)("UserKeyPrefix").ToString() Then
+                        ' UserKeyPrefix equals id). Checks before the earlier of the two start
+                        ' dates worked out above do not count.
+                        If ((CDate(CDate(_dataRow_UserKeyPrefix(index)("PayDate")).ToShortDateString()) < _
+                            datAsOfDate) Or id = _dataRow_UserKeyPrefix(index)("UserKeyPrefix").ToString()) AndAlso _
+                            CDate(CDate(_dataRow_UserKeyPrefix(index)("PayDate")).ToShortDateString()) >= _
+                            If(datFirstDateForHoursAccrued < datFirstDateForHoursUsed, datFirstDateForHoursAccrued, datFirstDateForHoursUsed) Then
                             str_SQL = "ID=" & _dataRow_UserKeyPrefix(index)("UserKeyPrefix").ToString()
 
                             _dataRow_PR_PayInformation = table_PR_PayInformation.Select(str_SQL)
@@ -477,9 +480,9 @@ Partial Module Module_PrintChecks
                                 intSickAccumulated = 0
 
                             Else
-                                ' Unlike vacation choice 0, sick accumulated always comes from the
-                                ' per-check amounts and replaces the check tally.
-                                intSickAccumulated = intSickAccruedFromSubQuery
+                                ' As in vacation choice 0, the per-check amounts replace the check
+                                ' tally only when some were added.
+                                If intSickAccruedFromSubQuery <> 0 Then intSickAccumulated = intSickAccruedFromSubQuery
 
                                 If _dataRow_PR_Sick(0)(6) > 0 Then
                                     intSickAccumulated += _dataRow_PR_Sick(0)(6)
@@ -487,10 +490,12 @@ Partial Module Module_PrintChecks
                                     intSickUsed -= _dataRow_PR_Sick(0)(6)
                                 End If
 
-                                ' This cap is applied even when field 5 is zero, so any positive
-                                ' total then becomes 0.
-                                intSickAccumulated = IIf(intSickAccumulated > _dataRow_PR_Sick(0)(5),
-                                                         _dataRow_PR_Sick(0)(5), intSickAccumulated)
+                                ' A positive field 5 caps accumulated hours. Zero or negative
+                                ' leaves them uncapped.
+                                If _dataRow_PR_Sick(0)(5) > 0 Then
+                                    intSickAccumulated = IIf(intSickAccumulated > _dataRow_PR_Sick(0)(5),
+                                                             _dataRow_PR_Sick(0)(5), intSickAccumulated)
+                                End If
 
 
                                 intSickAvailable = (intSickAccumulated - intSickUsed)
