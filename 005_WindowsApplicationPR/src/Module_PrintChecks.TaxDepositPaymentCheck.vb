@@ -42,16 +42,22 @@ Partial Module Module_PrintChecks
             C1PdfDocument1.DrawImage(C1Image, C1PdfDocument1.PageRectangle)
         End If
 
+        Dim db As MyDatabaseContext = Nothing
+        Dim font1 As Font = Nothing
+        Dim font2 As Font = Nothing
+        Dim FontBold As Font = Nothing
+        Dim FontItalic As Font = Nothing
+
         Try
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            db = New MyDatabaseContext(g_strConnectionString)
             Dim Check As Object = Nothing
             Dim CustomerInfo As Object = Nothing
 
-            Dim font1 As Font = New Font(strFont, 11)
-            Dim font2 As Font = New Font(strFont, 9)
-            Dim FontBold As Font = New Font(strFont, 11, FontStyle.Bold)
-            Dim FontItalic As Font = New Font(strFont, 11, FontStyle.Italic)
+            font1 = New Font(strFont, 11)
+            font2 = New Font(strFont, 9)
+            FontBold = New Font(strFont, 11, FontStyle.Bold)
+            FontItalic = New Font(strFont, 11, FontStyle.Italic)
 
 
             Dim strID As String = String.Empty
@@ -78,6 +84,7 @@ Partial Module Module_PrintChecks
 
                     If Not Check Is Nothing Then
 
+                        CustomerInfo = Nothing
                         If Not IsNothing(C1FlexGrid1(intRow, 10)) Then
                             Dim strTDID As String = C1FlexGrid1(intRow, 10).ToString
 
@@ -97,6 +104,8 @@ Partial Module Module_PrintChecks
                                         (strMyImageFileName)
                                 C1Image = Image.FromStream(OutputImage)
                                 C1PdfDocument1.DrawImage(C1Image, C1PdfDocument1.PageRectangle)
+                                C1Image.Dispose()
+                                OutputImage.Dispose()
                             End If
                         End If
 
@@ -298,7 +307,7 @@ Partial Module Module_PrintChecks
                         End If
 
                         ' The payee address is drawn only when a payee record was found for this
-                        ' or an earlier row.
+                        ' row.
                         If Not (CustomerInfo Is Nothing) Then
                             _rect.X = cTop + 60
                             _rect.Y = cLeft + 385
@@ -331,6 +340,11 @@ Partial Module Module_PrintChecks
             ' PDF is written.
             MsgBox("File can not be created. System will abort." & vbNewLine & exx.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
         Finally
+            If db IsNot Nothing Then db.Dispose()
+            If font1 IsNot Nothing Then font1.Dispose()
+            If font2 IsNot Nothing Then font2.Dispose()
+            If FontBold IsNot Nothing Then FontBold.Dispose()
+            If FontItalic IsNot Nothing Then FontItalic.Dispose()
             ' Runs after viewing returns and also after a failure, so the temp file is removed
             ' either way.
             If System.IO.File.Exists(strFName) Then
