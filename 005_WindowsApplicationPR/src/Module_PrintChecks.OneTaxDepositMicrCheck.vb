@@ -165,6 +165,8 @@ Partial Module Module_PrintChecks
 
             imgLogo = Image.FromStream(s)
             C1PdfDocument1.DrawImage(imgLogo, rect1)
+            imgLogo.Dispose()
+            s.Dispose()
 
             'Print Signature if the option was enabled
             GetImageFromDB(imgSignature, lngIdSignature)
@@ -204,18 +206,17 @@ Partial Module Module_PrintChecks
 
             If Not aBusinessName Is Nothing Then
 
-                Dim text As Font = New Font(strFont, 11)
-                Dim text8 As Font = New Font(strFont, 9)
-                Dim textBold As Font = New Font(strFont, 11, FontStyle.Bold)
-                Dim textItalic As Font = New Font(strFont, 11, FontStyle.Italic)
                 ' A fixed-pitch font keeps each character of these strings the same width, so each
                 ' string's length on the page does not depend on which digits it holds.
-                Dim textForAccount As Font = New Font("Courier New", 12)
+                Using text As Font = New Font(strFont, 11), text8 As Font = New Font(strFont, 9), _
+                      textBold As Font = New Font(strFont, 11, FontStyle.Bold), _
+                      textItalic As Font = New Font(strFont, 11, FontStyle.Italic), _
+                      textForAccount As Font = New Font("Courier New", 12), _
+                      sf As StringFormat = New StringFormat
 
                 Dim decTempYPosition As Decimal = 0
 
                 Dim rectArea As RectangleF = C1PdfDocument1.PageRectangle
-                Dim sf As StringFormat = New StringFormat
                 Dim blnNewPage As Boolean
 
                 blnNewPage = False
@@ -262,6 +263,8 @@ Partial Module Module_PrintChecks
                             Dim s As System.IO.Stream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strFormatType)
                             imgLogo = Image.FromStream(s)
                             C1PdfDocument1.DrawImage(imgLogo, rect1)
+                            imgLogo.Dispose()
+                            s.Dispose()
 
                             'Print Signature if the option was enabled
                             If m_PrintSignature Then
@@ -515,6 +518,7 @@ Partial Module Module_PrintChecks
                 C1PdfDocument1.Save(strPDFFilePath)
                 StartAndWaitProcess(strPDFFilePath)
 
+                End Using
             End If
         Catch ex As Exception
             ' Every failure inside the Try ends here. The caller gets no signal that printing
