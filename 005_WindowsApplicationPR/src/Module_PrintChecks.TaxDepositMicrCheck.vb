@@ -125,7 +125,7 @@ Partial Module Module_PrintChecks
         End If
 
         Try
-            Dim myDatabaseContext As New MyDatabaseContext(g_strConnectionString)
+            Using myDatabaseContext As New MyDatabaseContext(g_strConnectionString)
 
             ' First throws if the company has no business record. The Catch below then shows the
             ' message and nothing is saved.
@@ -140,12 +140,12 @@ Partial Module Module_PrintChecks
 
             If ListBusinessInfo IsNot Nothing Then
 
-                Dim currencySize8 As New System.Drawing.Font(strFont, 11)
-                Dim BodySmall As New System.Drawing.Font(strFont, 9)
-                Dim sumFormatFontBold As New System.Drawing.Font(strFont, 11, Drawing.FontStyle.Bold)
-                Dim summaryFontItalic As New System.Drawing.Font(strFont, 11, System.Drawing.FontStyle.Italic)
-                ' The MICR line is drawn only in this font, which is looked up by name.
-                Dim summaryFont_14 As New System.Drawing.Font("SWIFT_ABA_N2", 12)
+                ' The MICR line is drawn only in summaryFont_14, which is looked up by name.
+                Using currencySize8 As New System.Drawing.Font(strFont, 11),
+                      BodySmall As New System.Drawing.Font(strFont, 9),
+                      sumFormatFontBold As New System.Drawing.Font(strFont, 11, Drawing.FontStyle.Bold),
+                      summaryFontItalic As New System.Drawing.Font(strFont, 11, System.Drawing.FontStyle.Italic),
+                      summaryFont_14 As New System.Drawing.Font("SWIFT_ABA_N2", 12)
                 Dim NETCHK As Decimal = 0
                 Dim strCheckRegisterId As String = String.Empty
                 Dim chkRectangle As RectangleF = C1PdfDocument1.PageRectangle
@@ -171,6 +171,7 @@ Partial Module Module_PrintChecks
 
                         If CheckRegister IsNot Nothing Then
 
+                            TaxDepositPayeeInformation = Nothing
                             If IsNothing(C1FlexGrid1(r, 10)) = False Then
 
                                 Dim strPayeeId As String = C1FlexGrid1(r, 10).ToString
@@ -342,7 +343,7 @@ Partial Module Module_PrintChecks
                             C1PdfDocument1.DrawString(CheckRegister.Main_BusinessInfo.BusinessName & "", BodySmall, Brushes.Black, chkRectangle, mySringType)
 
                             chkRectangle.Y = chkRectangle.Y + intDate_Top
-                            C1PdfDocument1.DrawString(CheckRegister.Main_AddressInfo.Address2 & "", BodySmall, Brushes.Black, chkRectangle, mySringType)
+                            C1PdfDocument1.DrawString(CheckRegister.Main_BusinessInfo.BusinessName & "", BodySmall, Brushes.Black, chkRectangle, mySringType)
 
                             chkRectangle.Y = Page_Top + intDollar_Sign_Top + 10
                             chkRectangle.X = Page_Left
@@ -354,7 +355,7 @@ Partial Module Module_PrintChecks
                             chkRectangle.Y = chkRectangle.Y + intDate_Top
                             chkRectangle.X = Page_Left
 
-                            C1PdfDocument1.DrawString(CheckRegister.Main_AddressInfo.Address2 & "", sumFormatFontBold, Brushes.Black, chkRectangle, mySringType)
+                            C1PdfDocument1.DrawString(CheckRegister.Main_BusinessInfo.BusinessName & "", sumFormatFontBold, Brushes.Black, chkRectangle, mySringType)
 
                             chkRectangle.X = Page_Left + 425
                             C1PdfDocument1.DrawString(CheckRegister.Main_AddressInfo.Address1 & "", BodySmall, Brushes.Black, chkRectangle, mySringType)
@@ -367,11 +368,11 @@ Partial Module Module_PrintChecks
 
                             chkRectangle.Y = Page_Top + intDollar_Sign_Top + 30
                             chkRectangle.X = Page_Left + 80
-                            C1PdfDocument1.DrawString(C1FlexGrid1(r, 4).ToString, currencySize8, Brushes.Black, chkRectangle, mySringType)
+                            C1PdfDocument1.DrawString(Convert.ToString(C1FlexGrid1(r, 4)), currencySize8, Brushes.Black, chkRectangle, mySringType)
 
                             chkRectangle.Y = chkRectangle.Y + intDate_Top
                             chkRectangle.X = Page_Left + 80
-                            C1PdfDocument1.DrawString(C1FlexGrid1(r, 4).ToString, currencySize8, Brushes.Black, chkRectangle, mySringType)
+                            C1PdfDocument1.DrawString(Convert.ToString(C1FlexGrid1(r, 4)), currencySize8, Brushes.Black, chkRectangle, mySringType)
 
                             chkRectangle.Y = Page_Top + intDollar_Sign_Top + 45
                             chkRectangle.X = Page_Left + 335
@@ -477,8 +478,10 @@ Partial Module Module_PrintChecks
 
                 ' Finally deletes the file as soon as this call returns.
                 StartAndWaitProcess(strPDFFileName)
+                End Using
 
             End If
+            End Using
 
             Return
 
