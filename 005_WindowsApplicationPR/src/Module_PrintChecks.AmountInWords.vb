@@ -20,7 +20,7 @@ Partial Module Module_PrintChecks
         amount = amount.Trim()
         amount = amount.Replace("$", "")
         decimalLocation = amount.IndexOf(".")
-        If decimalLocation > 0 Then
+        If decimalLocation >= 0 Then
             ' Cents are padded or cut to two digits, not rounded: "1.5" gives "50" and "1.239"
             ' gives "23".
             Dim strCents As String = amount.Substring(decimalLocation + 1).PadRight(2, "0"c).Substring(0, 2)
@@ -53,7 +53,7 @@ Partial Module Module_PrintChecks
             Case "one"
                 strWriteOut = "one dollar"
             Case Else
-                strWriteOut = strWriteOut & "dollars"
+                strWriteOut = strWriteOut.Trim() & " dollars"
         End Select
 
         Select Case cents
@@ -74,7 +74,7 @@ Partial Module Module_PrintChecks
             ' Short groups such as "7" are padded to "007" so the fixed positions below hold.
             amount = amount.PadLeft(3, "0"c)
             If amount.Substring(0, 1) <> "0" Then
-                strInfo = GetDigit(amount.Substring(0, 1)) & " hundred"
+                strInfo = GetDigit(amount.Substring(0, 1)) & " hundred "
             End If
 
             If amount.Substring(1, 1) <> "0" Then
@@ -85,7 +85,7 @@ Partial Module Module_PrintChecks
 
         End If
 
-        Return strInfo
+        Return strInfo.TrimEnd()
     End Function
 
     ''' <summary>
