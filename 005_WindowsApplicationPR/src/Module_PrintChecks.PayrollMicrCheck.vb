@@ -120,6 +120,9 @@ Partial Module Module_PrintChecks
         pnMicrCheckLine = Pens.Blue
         strLogoFile = String.Empty
         imgSignLogo = Nothing
+        imgLogo = Nothing
+        rsLogo = Nothing
+        sgStandardCodeFont = Nothing
         intLeftMarginHorizontal = 25
         intTopMarginVertical = 0
         intLogoStartX = 0
@@ -195,8 +198,8 @@ Partial Module Module_PrintChecks
         ' rather than the message box. The resource name must match the embedded resource exactly,
         ' including the root namespace prefix.
         If Len(strLogoFile) <> 0 Then
-            Dim rs As Stream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strLogoFile)
-            imgLogo = Image.FromStream(rs)
+            rsLogo = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strLogoFile)
+            imgLogo = Image.FromStream(rsLogo)
             C1PdfDocument1.DrawImage(imgLogo, rectPageDesigner)
 
             ' The signature image is loaded once and reused on every page.
@@ -211,12 +214,13 @@ Partial Module Module_PrintChecks
             C1PdfDocument1.DrawLine(pnMicrCheckLine, rectSignLogo.X - 10, rectSignLogo.Y + 45, rectSignLogo.X + 200, rectSignLogo.Y + 45)
         End If
 
+        Dim BoldTimes12Font As Font = Nothing
+        Dim BoldTimes10Font As Font = Nothing
+        Dim ItallicTimes8Font As Font = Nothing
+        Dim ItallicTimes11Font As Font = Nothing
+        Dim MicrFont As Font = Nothing
+
         Try
-            Dim BoldTimes12Font As Font
-            Dim BoldTimes10Font As Font
-            Dim ItallicTimes8Font As Font
-            Dim ItallicTimes11Font As Font
-            Dim MicrFont As Font
 
             ' The font names do not reflect these settings. The family always comes from strFont,
             ' and the size and style come only from these constructor arguments.
@@ -329,7 +333,7 @@ Partial Module Module_PrintChecks
                     decAmount4 = 0
                     decAmount5 = 0
 
-                    strDataViewString = "PayrollEndDate = '" & C1FlexGrid1(i, 1).ToString
+                    strDataViewString = "PayrollEndDate = '" & C1FlexGrid1(i, 1).ToString & "'"
                     rc6 = dtPayroll.Select(strDataViewString)
                     ' With no payroll rows for this grid row, nothing is printed for it and no
                     ' page is used. Only the first matching row, rc6(0), is read.
@@ -352,6 +356,8 @@ Partial Module Module_PrintChecks
                                 ' line are drawn again for each later check.
                                 C1PdfDocument1.NewPage()
                                 If Len(strLogoFile) <> 0 Then
+                                    If imgLogo IsNot Nothing Then imgLogo.Dispose()
+                                    If rsLogo IsNot Nothing Then rsLogo.Dispose()
                                     rsLogo = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strLogoFile)
                                     imgLogo = Image.FromStream(rsLogo)
                                     C1PdfDocument1.DrawImage(imgLogo, rectPageDesigner)
@@ -552,7 +558,7 @@ Partial Module Module_PrintChecks
                             recPrint.Y = intTopMarginVertical + intCheckBottomSectionVerticalStart + 30
                             If C1FlexGrid1(i, 6).ToString.Trim.Length > 0 Then
                                 C1PdfDocument1.DrawString(C1FlexGrid1(i, 6).ToString, BoldTimes10Font, Brushes.Black, recPrint, sgStandardCodeFont)
-                            Else
+                            ElseIf rcEmployee.Length <> 0 Then
                                 C1PdfDocument1.DrawString(rcEmployee(0)("").ToString & "", BoldTimes10Font, Brushes.Black, recPrint, sgStandardCodeFont)
                             End If
                             recPrint.X = intLeftMarginHorizontal + 335
@@ -561,7 +567,7 @@ Partial Module Module_PrintChecks
                             recPrint.X = intLeftMarginHorizontal + 80
                             If C1FlexGrid1(i, 6).ToString.Trim.Length > 0 Then
                                 C1PdfDocument1.DrawString(C1FlexGrid1(i, 6).ToString, BoldTimes10Font, Brushes.Black, recPrint, sgStandardCodeFont)
-                            Else
+                            ElseIf rcEmployee.Length <> 0 Then
                                 C1PdfDocument1.DrawString(rcEmployee(0)("").ToString & "", BoldTimes10Font, Brushes.Black, recPrint, sgStandardCodeFont)
                             End If
                             recPrint.X = intLeftMarginHorizontal + 335
@@ -932,6 +938,14 @@ Partial Module Module_PrintChecks
             ' from a partly built document.
             MsgBox("Error creating PDF file: " + ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
         Finally
+            If BoldTimes12Font IsNot Nothing Then BoldTimes12Font.Dispose()
+            If BoldTimes10Font IsNot Nothing Then BoldTimes10Font.Dispose()
+            If ItallicTimes8Font IsNot Nothing Then ItallicTimes8Font.Dispose()
+            If ItallicTimes11Font IsNot Nothing Then ItallicTimes11Font.Dispose()
+            If MicrFont IsNot Nothing Then MicrFont.Dispose()
+            If sgStandardCodeFont IsNot Nothing Then sgStandardCodeFont.Dispose()
+            If imgLogo IsNot Nothing Then imgLogo.Dispose()
+            If rsLogo IsNot Nothing Then rsLogo.Dispose()
             'Delete the file you created, if it exists.
             If File.Exists(strFileTemp) Then
                 ' Finally runs only after the viewer process has exited, so the file stays in
