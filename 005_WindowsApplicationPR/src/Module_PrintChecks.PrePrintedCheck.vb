@@ -276,6 +276,8 @@ Partial Module Module_PrintChecks
                                     imageWatermark = Image.FromStream(myStream)
 
                                     C1PdfDocument1.DrawImage(imageWatermark, Location1)
+                                    imageWatermark.Dispose()
+                                    myStream.Dispose()
                                     If m_PrintSignature Then
                                         C1PdfDocument1.DrawImage(imageSignature, SignLocation)    'Adding signature here will be printed.
                                     End If
@@ -304,7 +306,7 @@ Partial Module Module_PrintChecks
                                     If C1FlexGrid1(intFirstDimension, 6).ToString.Trim.Length > 0 Then
                                         C1PdfDocument1.DrawString(C1FlexGrid1(intFirstDimension, 6).ToString, F9, Brushes.Black, Location, sf)
                                     Else
-                                        C1PdfDocument1.DrawString(drEmployee(0).Item("tblClient_UpdateSubtitle").ToString & "", F9, Brushes.Black, Location, sf)
+                                        C1PdfDocument1.DrawString(If(drEmployee.Length > 0, drEmployee(0).Item("tblClient_UpdateSubtitle").ToString, "") & "", F9, Brushes.Black, Location, sf)
                                     End If
                                     Location.X = intX0 + 480
                                     If blnPrintDollarSign Then
@@ -321,7 +323,7 @@ Partial Module Module_PrintChecks
                                     If C1FlexGrid1(intFirstDimension, 6).ToString.Trim.Length > 0 Then
                                         C1PdfDocument1.DrawString(C1FlexGrid1(intFirstDimension, 6).ToString, F9, Brushes.Black, Location, sf)
                                     Else
-                                        C1PdfDocument1.DrawString(drEmployee(0).Item("tblClient_UpdateSubtitle").ToString & "", F9, Brushes.Black, Location, sf)
+                                        C1PdfDocument1.DrawString(If(drEmployee.Length > 0, drEmployee(0).Item("tblClient_UpdateSubtitle").ToString, "") & "", F9, Brushes.Black, Location, sf)
                                     End If
                                     Location.X = intX0 + 480
                                     If blnPrintDollarSign Then
@@ -342,10 +344,11 @@ Partial Module Module_PrintChecks
                                     C1PdfDocument1.DrawString(strMessage, F9, Brushes.Black, Location, sf)
                                 End If
                             Else
+                                Location.X = intX0 + 60
                                 If C1FlexGrid1(intFirstDimension, 6).ToString.Trim.Length > 0 Then
                                     C1PdfDocument1.DrawString(C1FlexGrid1(intFirstDimension, 6).ToString, F9, Brushes.Black, Location, sf)
                                 Else
-                                    C1PdfDocument1.DrawString(drEmployee(0).Item("tblClient_UpdateSubtitle").ToString & "", F9, Brushes.Black, Location, sf)
+                                    C1PdfDocument1.DrawString(If(drEmployee.Length > 0, drEmployee(0).Item("tblClient_UpdateSubtitle").ToString, "") & "", F9, Brushes.Black, Location, sf)
                                 End If
                                 Location.X = intX0 + 480
                                 If blnPrintDollarSign Then
@@ -389,14 +392,13 @@ Partial Module Module_PrintChecks
                                         ' The city line moves down to +160 only when a second
                                         ' address line was printed. Otherwise it takes +150. Mid
                                         ' keeps the first 5 characters of Zip, so "12345-6789"
-                                        ' prints as "12345". A DBNull Zip makes CStr throw, which
-                                        ' ends the whole run in the Catch.
+                                        ' prints as "12345". A DBNull Zip prints as an empty zip.
                                         strMessage = drName(0).Item("tblCheck_Recipient_CityStateZip") & "" & _
-                                                     drName(0).Item("CityState") & " " & Mid(CStr(drName(0).Item("Zip")), 1, 5)
+                                                     drName(0).Item("CityState") & " " & Mid(drName(0).Item("Zip") & "", 1, 5)
                                         C1PdfDocument1.DrawString(strMessage, objFonts, Brushes.Black, Location, sf)
                                     Else
                                         strMessage = drName(0).Item("tblCheck_Recipient_CityStateZip") & "" & _
-                                                     drName(0).Item("CityState") & " " & Mid(CStr(drName(0).Item("Zip")), 1, 5)
+                                                     drName(0).Item("CityState") & " " & Mid(drName(0).Item("Zip") & "", 1, 5)
                                         C1PdfDocument1.DrawString(strMessage, objFonts, Brushes.Black, Location, sf)
                                     End If
 
@@ -435,7 +437,7 @@ Partial Module Module_PrintChecks
                             If C1FlexGrid1(intFirstDimension, 6).ToString.Trim.Length > 0 Then
                                 C1PdfDocument1.DrawString(C1FlexGrid1(intFirstDimension, 6).ToString, F9, Brushes.Black, Location, sf)
                             Else
-                                C1PdfDocument1.DrawString(drEmployee(0).Item("tblClient_UpdateSubtitle").ToString & "", F9, Brushes.Black, Location, sf)
+                                C1PdfDocument1.DrawString(If(drEmployee.Length > 0, drEmployee(0).Item("tblClient_UpdateSubtitle").ToString, "") & "", F9, Brushes.Black, Location, sf)
                             End If
 
                             Location.X = intX0 + 335
@@ -446,7 +448,7 @@ Partial Module Module_PrintChecks
                             If C1FlexGrid1(intFirstDimension, 6).ToString.Trim.Length > 0 Then
                                 C1PdfDocument1.DrawString(C1FlexGrid1(intFirstDimension, 6).ToString, F9, Brushes.Black, Location, sf)
                             Else
-                                C1PdfDocument1.DrawString(drEmployee(0).Item("tblClient_UpdateSubtitle").ToString & "", F9, Brushes.Black, Location, sf)
+                                C1PdfDocument1.DrawString(If(drEmployee.Length > 0, drEmployee(0).Item("tblClient_UpdateSubtitle").ToString, "") & "", F9, Brushes.Black, Location, sf)
                             End If
 
                             Location.X = intX0 + 335
