@@ -76,9 +76,9 @@ Partial Module Module_PrintChecks
             Using cmVitals As New SqlCeCommand(strSQL, x)
                 'open db connection
                 x.Open()
+                Dim F As Font = Nothing, F1 As Font = Nothing, F3 As Font = Nothing, F4 As Font = Nothing
+                Dim newfont As Font = Nothing
                 Try
-                    Dim F, F1, F3, F4 As Font
-                    Dim newfont As Font
                     Dim securityManager As MainSecurityManager
                     Dim FS As String
                     FS = StringProtection.StringTable.GetString(193440)
@@ -161,6 +161,8 @@ Partial Module Module_PrintChecks
                                 ByteStream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strImageName)
                                 imIcon = Image.FromStream(ByteStream)
                                 C1PdfDocument1.DrawImage(imIcon, arrRect)
+                                imIcon.Dispose()
+                                ByteStream.Dispose()
                                 ' The signature is loaded once and reused for every copy.
                                 ' m_PrintSignature is read after this call and decides whether it
                                 ' is drawn. Without a template image, the signature is never
@@ -184,6 +186,8 @@ Partial Module Module_PrintChecks
                                         ByteStream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strImageName)
                                         imIcon = Image.FromStream(ByteStream)
                                         C1PdfDocument1.DrawImage(imIcon, arrRect)
+                                        imIcon.Dispose()
+                                        ByteStream.Dispose()
                                         If m_PrintSignature = True Then
                                             C1PdfDocument1.DrawImage(ipCheckSignature, crpt)
                                         End If
@@ -339,6 +343,11 @@ Partial Module Module_PrintChecks
                     MsgBox(StringProtection.StringTable.GetString(194790) & Ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
                 Finally
                     x.Close()
+                    If F IsNot Nothing Then F.Dispose()
+                    If F1 IsNot Nothing Then F1.Dispose()
+                    If F3 IsNot Nothing Then F3.Dispose()
+                    If F4 IsNot Nothing Then F4.Dispose()
+                    If newfont IsNot Nothing Then newfont.Dispose()
                     ' The file is deleted whether printing succeeded or failed, so no copy stays
                     ' on disk after this method.
                     If File.Exists(strCopyPath) = True Then
