@@ -21,11 +21,12 @@ Partial Module Module_PrintChecks
             Dim blnHaveReg As Boolean = False
 
             ' Every earning description the employee had on a non-voided check of type 2 in the
-            ' range. A description missing from this check still gets a totals-only line.
+            ' range up to this one. A description missing from this check still gets a totals-only
+            ' line.
             Dim lstDescriptions = (From p In dbUtility.PR_PayInformation
                                    Join c In dbUtility.Main_CheckRegister
                                    On p.PostID Equals c.Id
-                                   Where CDate(c.CheckDate) >= datDate1 And CDate(c.CheckDate) <= datDate2 And c.IdEmployee.Equals(employeeID) And Not c.CheckVoid And c.CheckType.Equals(2)
+                                   Where CDate(c.CheckDate) >= datDate1 And CDate(c.CheckDate) <= datDate2 And c.IdEmployee.Equals(employeeID) And c.Id <= id And Not c.CheckVoid And c.CheckType.Equals(2)
                                    Select p.IdDescription, p.PR_Descriptions.Description Distinct).ToList
 
             For i As Integer = 0 To lstDescriptions.Count - 1
