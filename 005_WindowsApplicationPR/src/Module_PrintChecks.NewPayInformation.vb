@@ -199,9 +199,9 @@ Partial Module Module_PrintChecks
                                 paycheckdate = rowPayInfo(j)("PR_PayrollPayInformation_Date")
                                 ' Rows reaching here never have a parent equal to id, since the
                                 ' first test would have taken them. So only the amount totals can
-                                ' change in this branch. The parent test compares strings, so "9"
-                                ' >= "10" holds.
-                                If CDate(paycheckdate.ToShortDateString) = datAsOfDate And id >= rowPayInfo(j)("PR_PayrollPayInformation_Parent_ID").ToString Then
+                                ' change in this branch. The parent test compares the IDs as
+                                ' numbers.
+                                If CDate(paycheckdate.ToShortDateString) = datAsOfDate And Val(id) >= Val(rowPayInfo(j)("PR_PayrollPayInformation_Parent_ID").ToString) Then
                                     Select Case rowPayInfo(j)("PR_PayrollPayInformation_BillingBasisType")
                                         Case 1
                                             If rowPayInfo(j)("PR_PayrollPayInformation_BillingTotalBasis") <> 0 Then
