@@ -6,7 +6,7 @@ Partial Module Module_PrintChecks
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> _
 Private Function GetDedInformation(ByRef lstData As List(Of CheckDedInformationStruct), ByVal id As String, ByVal employeeID As String, ByVal datDate1 As DateTime, ByVal datDate2 As DateTime) As Boolean
         Try
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             Dim intAmount As Object, i As Integer
             Dim qryDed As Object
             Dim rowDed As PR_DeductionInformation
@@ -29,7 +29,7 @@ Private Function GetDedInformation(ByRef lstData As List(Of CheckDedInformationS
                     ' Running total over the employee's non-voided checks in the range with Id at
                     ' most this check's, ordering checks by Id, not date.
                     intAmount = (From dr In db.PR_DeductionInformation
-                                 Where dr.IdDescription.Equals(strDeducation) And dr.Main_CheckRegister.IdEmployee.Equals(employeeID) And dr.Main_CheckRegister.Id <= CDbl(id) And
+                                 Where dr.IdDescription = CDbl(strDeducation) And dr.Main_CheckRegister.IdEmployee.Equals(employeeID) And dr.Main_CheckRegister.Id <= CDbl(id) And
                                  (dr.Main_CheckRegister.CheckDate.Value >= datDate1 And dr.Main_CheckRegister.CheckDate.Value <= datDate2) And
                                  Not dr.Main_CheckRegister.CheckVoid).Sum(Function(r2) r2.Amount)
                     lstData.Add(New CheckDedInformationStruct(rowDed.PR_Descriptions.Description, CDec(rowDed.Amount), CDec(intAmount)))
@@ -38,13 +38,14 @@ Private Function GetDedInformation(ByRef lstData As List(Of CheckDedInformationS
                 ' Not on this check: listed with amount zero but still given its running total.
                 If blnAnyData = False Then
                     intAmount = (From dr In db.PR_DeductionInformation
-                                 Where dr.IdDescription.Equals(strDeducation) And dr.Main_CheckRegister.IdEmployee.Equals(employeeID) And dr.Main_CheckRegister.Id <= CDbl(id) And
+                                 Where dr.IdDescription = CDbl(strDeducation) And dr.Main_CheckRegister.IdEmployee.Equals(employeeID) And dr.Main_CheckRegister.Id <= CDbl(id) And
                                  (dr.Main_CheckRegister.CheckDate.Value >= datDate1 And dr.Main_CheckRegister.CheckDate.Value <= datDate2) And
                                  Not dr.Main_CheckRegister.CheckVoid).Sum(Function(r2) r2.Amount)
                     lstData.Add(New CheckDedInformationStruct(lstDeduc(i).Description.ToString, 0, CDec(intAmount)))
                 End If
             Next
             Return True
+            End Using
         Catch ex As Exception
             ' Any failure returns False, including an id that does not convert to a number, and
             ' entries already added stay in lstData.
