@@ -161,9 +161,10 @@ Module Module_RI
                      If employeeInfoReader IsNot Nothing Then employeeInfoReader.Dispose()
                   End Try
                Catch excep As Exception
+                  AMEMessageBoxShow(0, excep.Message)
                Finally
-                  ' This runs both on success and after an exception, which the empty Catch
-                  ' discards. Rows already added stay in the grid.
+                  ' This runs both on success and after an exception, which the Catch
+                  ' shows to the user. Rows already added stay in the grid.
                   employeeInfoConnection.Close()
                End Try
             Finally
