@@ -2,7 +2,7 @@ Imports System.Text.RegularExpressions
 
 Module Module_RegularExpressions
 
-    Dim patternEmail As String = ("[.\-_a-z0-9]+@([a-z0-9][\-a-z0-9]+\.)+[a-z]{2,5}")
+    Dim patternEmail As String = ("^[.\-_+'a-zA-Z0-9]+@([a-zA-Z0-9][\-a-zA-Z0-9]+\.)+[a-zA-Z]{2,}$")
     Dim patternID As String = ("[0-9]{6}[A-Z]{9}")
     Dim patternHours As String = ("^(0?\d|1\d|2[0-3]):([0-5]\d)$")
 
@@ -25,12 +25,12 @@ Module Module_RegularExpressions
             Dim matchPatternPOBox As Match = regEx1.Match(workLine)
 
             ' A room keyword with no PO box keeps the whole line as the street. Otherwise the
-            ' street becomes the PO box text, which may be empty.
+            ' street becomes the PO box text, or the whole line when there is no PO box.
             If matchPatternPOBox.Groups(0).Value.Length = 0 And matchPattern.Groups(0).Value.Length > 0 Then
                 txtStreet = workLine
                 txtRoom = ""
             Else
-                txtStreet = matchPatternPOBox.Groups(0).Value
+                txtStreet = If(matchPatternPOBox.Groups(0).Value.Length = 0, workLine, matchPatternPOBox.Groups(0).Value)
                 txtRoom = matchPattern.Groups(0).Value
             End If
         Catch ex As System.Exception
