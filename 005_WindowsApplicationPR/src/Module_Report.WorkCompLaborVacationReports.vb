@@ -98,7 +98,7 @@ Partial Module Module_Report
                                         And p.Main_CheckRegister.IdEmployee.Equals(row.employeeCode)
                                     Select New With {Key .PayType = p.PayType,
                                                      Key .PayMethod = p.PayMethod,
-                                                     Key .WCRate = p.WorkCompRate,
+                                                     Key .WCRate = If(p.WorkCompRate Is Nothing, 0, p.WorkCompRate),
                                                      Key .RegAmount = p.RegAmount,
                                                      Key .RegHours = p.RegHours,
                                                      Key .OTAmount = p.OTAmount,
@@ -131,7 +131,7 @@ Partial Module Module_Report
 
                         For Each r In QPayInfo
                             If strWCCode.Length = 0 Then
-                                strWCCode = IIf(r.WCRate Is Nothing, 0, r.WCRate.ToString)
+                                strWCCode = If(r.WCRate Is Nothing, "0", r.WCRate.ToString)
                             ElseIf strWCCode <> r.WCRate.ToString Then
                                 WC_pay_Rate = WC_Pay * Val(strWCCode) / 100
                                 total_RegWages += RegWages
@@ -141,6 +141,7 @@ Partial Module Module_Report
                                 total_WCRate += WC_pay_Rate
 
                                 AddBodyLineForWorkerCompensationReport(_c1pdf, 120 + i, fontReportValueSmall, strEmployeeCodeName, RegWages.ToString("n2"), RegHours.ToString("n2"), OTWages.ToString("n2"), OTHours.ToString("n2"), DTWages.ToString("n2"), DTHours.ToString("n2"), WC_Pay.ToString("n2"), strWCCode, WC_pay_Rate.ToString("n2"))
+                                i = i + 10
 
                                 RegHours = 0
                                 OTHours = 0
@@ -214,6 +215,8 @@ Partial Module Module_Report
 
         Catch ex As Exception
             MsgBox("Error generating report! Please try again or call technical support:" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            db.Dispose()
         End Try
 
     End Sub
