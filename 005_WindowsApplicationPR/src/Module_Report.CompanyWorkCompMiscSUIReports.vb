@@ -100,7 +100,8 @@ Partial Module Module_Report
 
                         qryEmployeeList = (From payinfo In db.PR_PayInformation Where CDate(payinfo.Main_CheckRegister.CheckDate) >= CDate(strDate1) _
                                 And CDate(payinfo.Main_CheckRegister.CheckDate) <= CDate(strDate2) _
-                                 And payinfo.WorkCompRate.Equals(objDistinctRate.Value) _
+                                 And If(payinfo.WorkCompRate Is Nothing, 0, payinfo.WorkCompRate).Equals(objDistinctRate.Value) _
+                                 And payinfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 And payinfo.Main_CheckRegister.PR_EmployeeInfo.WC _
                                 Select PayType = payinfo.PayType, PayMethod = payinfo.PayMethod, RegAmount = payinfo.RegAmount, _
                                                 RegHours = payinfo.RegHours, OTAmount = payinfo.OTAmount, OTHours = payinfo.OTHours, _
                                                 DTAmount = payinfo.DTAmount, DTHours = payinfo.DTHours, TotalAmount = payinfo.TotalAmount)
@@ -109,7 +110,8 @@ Partial Module Module_Report
                         ' When tip wages are left out, rows with IdDescription 5 are dropped.
                         qryEmployeeList = (From payinfo In db.PR_PayInformation Where CDate(payinfo.Main_CheckRegister.CheckDate) >= CDate(strDate1) _
                                 And CDate(payinfo.Main_CheckRegister.CheckDate) <= CDate(strDate2) _
-                                 And payinfo.WorkCompRate.Equals(objDistinctRate.Value) And payinfo.IdDescription <> 5 _
+                                 And If(payinfo.WorkCompRate Is Nothing, 0, payinfo.WorkCompRate).Equals(objDistinctRate.Value) And payinfo.IdDescription <> 5 _
+                                 And payinfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 And payinfo.Main_CheckRegister.PR_EmployeeInfo.WC _
                                  Select PayType = payinfo.PayType, PayMethod = payinfo.PayMethod, WCRate = payinfo.WorkCompRate, RegAmount = payinfo.RegAmount, _
                                                RegHours = payinfo.RegHours, OTAmount = payinfo.OTAmount, OTHours = payinfo.OTHours, _
                                                DTAmount = payinfo.DTAmount, DTHours = payinfo.DTHours, TotalAmount = payinfo.TotalAmount)
@@ -122,12 +124,12 @@ Partial Module Module_Report
 
                         For Each objEmp In qryEmployeeList
 
-                            'Paytype
+                            'Pay rate
                             If strPayRate.Length = 0 Then
 
-                                strPayRate = objEmp.PayType.ToString
+                                strPayRate = objDistinctRate.Value.ToString
 
-                            ElseIf strPayRate <> objEmp.PayType.ToString Then
+                            ElseIf strPayRate <> objDistinctRate.Value.ToString Then
 
                                 'Calc the pays
                                 sngCompen = sngTotalPay * (Val(strPayRate)) / 100
@@ -152,7 +154,7 @@ Partial Module Module_Report
                                 sngTotalPay = 0
                                 sngCompen = 0
 
-                                strPayRate = objEmp.PayType.ToString
+                                strPayRate = objDistinctRate.Value.ToString
 
                             End If
 
@@ -218,6 +220,8 @@ Partial Module Module_Report
         Catch ex As Exception
             ' Pages already drawn stay in _c1pdf when a failure stops the report.
             MsgBox("Error on PrintAllCompanyWorkerCompensationReport: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            db.Dispose()
         End Try
 
     End Sub
