@@ -148,6 +148,7 @@ Partial Module Module_Report
                     _c1pdf.DrawString("Check No : " + i.CheckNumber.ToString(), fontReportLabel, Brushes.Black, rec, sf)
                     rec.X = xOffset + 440
                     _c1pdf.DrawString("Net : " + i.CheckTotalAmount.ToString(), fontReportLabel, Brushes.Black, rec, sf)
+                    lineHeight += 25
 
                 Next
 
