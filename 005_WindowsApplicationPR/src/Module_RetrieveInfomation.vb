@@ -16,7 +16,7 @@ Module Module_RetrieveInfomation
 
     ''' <summary>
     ''' Hashtable.Add throws on a key that is already present, so the table must not already hold
-    ''' these keys. Any exception is swallowed, leaving the table partly filled. If there is no
+    ''' these keys. Any exception is shown in a message, leaving the table partly filled. If there is no
     ''' business row with Id 1, the table is left unchanged.
     ''' </summary>
     Friend Sub RetrieveCompanyInfomation(ByRef ht_temp As Hashtable)
@@ -63,6 +63,7 @@ Module Module_RetrieveInfomation
             End If
 
         Catch ex As Exception
+            MsgBox("Error load company information: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
@@ -98,10 +99,10 @@ Module Module_RetrieveInfomation
         Dim res As Decimal = 0
         Dim dblAmount As Nullable(Of Decimal)
 
-        ' These dates are parsed before the Try, so a year string CDate cannot read throws to the
+        ' These dates are built before the Try, so a year string CInt cannot read throws to the
         ' caller instead of returning 0.
-        datFirstDay = CDate("1-1-" & strYear)
-        datLastDay = CDate("12-31-" & strYear)
+        datFirstDay = DateSerial(CInt(strYear), 1, 1)
+        datLastDay = DateSerial(CInt(strYear), 12, 31)
 
         Try
             Dim dbContext As New MyDatabaseContext(g_strConnectionString)
@@ -198,7 +199,7 @@ Module Module_RetrieveInfomation
 
             Dim entities = From t In dbContext.Main_CheckRegister
                                                      From r In dbContext.PR_DeductionInformation
-                                                     Where t.IdEmployee.Equals(strEmployeeId) And
+                                                     Where t.IdEmployee = CDbl(strEmployeeId) And
                                                            (t.CheckDate >= datFirstDay And
                                                            t.CheckDate <= datLastDay) AndAlso
                                                            t.CheckType.Equals(ePayrollType.eDeduction) And
@@ -277,6 +278,7 @@ Module Module_RetrieveInfomation
             End If
 
         Catch ex As Exception
+            MsgBox("Error load state W-2 information: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
@@ -336,6 +338,7 @@ Module Module_RetrieveInfomation
             End If
 
         Catch ex As Exception
+            MsgBox("Error load vendor information: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
