@@ -88,6 +88,7 @@ Module Module_SC
                         strName = IIf(Not IsDBNull(dr1(0).Item(3)), dr1(0).Item(3), "")
                         strABC = "" + employeeInfoReader("EMPNO").ToString
                         dr4 = dtEmployeeInfoTable.Select(strABC, "PayDate Desc")
+                        bClaimWarranty = False
                         If Not IsDBNull(dr1(0).Item(62)) Then
                            bClaimWarranty = dr1(0).Item(62)
                         End If
@@ -144,10 +145,10 @@ Module Module_SC
                      If employeeInfoReader IsNot Nothing Then employeeInfoReader.Dispose()
                   End Try
                Catch excep As Exception
-
+                  AMEMessageBoxShow(0, excep.Message)
                Finally
-                  ' This runs both on success and after an exception, which the empty Catch
-                  ' discards. Rows already added stay in the grid.
+                  ' This runs both on success and after an exception, which the Catch
+                  ' shows to the user. Rows already added stay in the grid.
                   employeeInfoConnection.Close()
                End Try
             Finally
