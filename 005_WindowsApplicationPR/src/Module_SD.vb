@@ -55,7 +55,7 @@ Module Module_SD
                         While l_DataReader.Read
                             Dim drw() As DataRow
 
-                            strStr = "ssn = '" & l_DataReader.Item("ssn").ToString
+                            strStr = "ssn = '" & l_DataReader.Item("ssn").ToString & "'"
                             drw = dtW2info.Select(strStr)
 
                             ' An employee gets a row only if their W2 record has this state.
@@ -67,19 +67,21 @@ Module Module_SD
 
                                 strEINSSN = CType(IIf(Not IsDBNull(drw(0).Item(4)), drw(0).Item(4), ""), String)
 
-                                strStr = "slipSSN = '" & l_DataReader.Item("ssn").ToString
+                                strStr = "slipSSN = '" & l_DataReader.Item("ssn").ToString & "'"
                                 ' Rows come in slipDatePay order. The cap split below relies on
                                 ' earlier pay being counted first.
                                 Dim drMSG() As DataRow = dtGrossWages.Select(strStr, "slipDatePay")
 
                                 If Not IsDBNull(drw(0).Item(62)) Then
                                     blnCheckHandWriteSLA = drw(0).Item(62)
+                                Else
+                                    blnCheckHandWriteSLA = False
                                 End If
 
 
                                 For i As Integer = 0 To drMSG.GetUpperBound(0)
 
-                                    strStr = "Pyhdr_SSN = '" & drMSG(i).Item(0).ToString
+                                    strStr = "Pyhdr_SSN = '" & drMSG(i).Item(0).ToString & "'"
                                     Dim drSD As DataRow() = dtCheckRecovery.Select(strStr, "PAYSDTL_AGY_USE_CODE")
 
                                     ' This is the amount for a single paycheck, built from its
@@ -93,7 +95,7 @@ Module Module_SD
                                         ' row; otherwise it comes from the empmaster row.
                                         If drSD(j).Item(20) Then
 
-                                            strStr = "Number = '" & drSD(j).Item(19).ToString
+                                            strStr = "Number = '" & drSD(j).Item(19).ToString & "'"
                                             dr = dtMSGCheckRecovery.Select(strStr)
                                             ' An amount counts only if drw(0).Item(19) is set and
                                             ' either the hand-write flag or dr(0).Item(5) is set.
@@ -104,7 +106,7 @@ Module Module_SD
 
                                         Else
 
-                                            strStr = "Number = '" & drSD(j).Item(19).ToString
+                                            strStr = "Number = '" & drSD(j).Item(19).ToString & "'"
                                             dr = dtEmpMaster.Select(strStr)
                                             ' blnFlagReportNonSLA is False only when Item(1) is 2.
                                             blnFlagReportNonSLA = CType(IIf(dr(0).Item(1) = 2, False, True), Boolean)
