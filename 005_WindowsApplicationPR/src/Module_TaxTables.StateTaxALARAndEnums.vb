@@ -114,7 +114,7 @@ Partial Module Module_TaxTables
                 strMaritalStatus = "hh"
         End Select
 
-        dblDeductions = AL_GetStandardDeduction(xml_doc, nsm, 1, strMaritalStatus, dblDeductions)
+        dblDeductions = AL_GetStandardDeduction(xml_doc, nsm, 1, strMaritalStatus, intPayPeriod)
         ' Federal withholding is annualized and rounded to whole units, then deducted along with
         ' the standard deduction.
         dblDeductions = dblDeductions + FormatNumber(dblFWTAmount * intPayPeriodNum, 0)
@@ -137,9 +137,10 @@ Partial Module Module_TaxTables
 
         End If
 
-        ' From here dblDeductions holds annual taxable income. A negative value falls in the 2%
-        ' branch and gives a negative tax.
+        ' From here dblDeductions holds annual taxable income. A negative value is treated as
+        ' zero, so no negative tax results.
         dblDeductions = intPayPeriod - dblDeductions
+        If dblDeductions < 0 Then dblDeductions = 0
 
         ' This branch uses doubled bracket widths: 2% on the first 1000, 4% on the next 5000 and
         ' 5% above. For example, 10000 taxable gives 20 + 200 + 200 = 420.
