@@ -202,7 +202,9 @@ Partial Module Module_TaxTables
             Dim stream As Stream = assembly.GetManifestResourceStream(strPath)
             nsmgr.AddNamespace("PR_Setup", "http://tempuri.org/PR_Setup.xsd")
             Dim xml_doc As New XmlDocument(table)
-            xml_doc.Load(stream)
+            Using stream
+                xml_doc.Load(stream)
+            End Using
             strPeriod = "ConfigurationInfo/TaxTables/TaxTable[@State=" & Chr(34) & "CO_CountyTax" & Chr(34) & " and @Code = " & Chr(34) & strCountyCode & Chr(34) & "]"
             Dim nodelist As XmlNodeList = xml_doc.SelectNodes(strPeriod, nsmgr)
             For Each node As XmlNode In nodelist
@@ -288,11 +290,12 @@ Partial Module Module_TaxTables
 
         If objLocalityRateInfo IsNot Nothing Then
             If objLocalityRateInfo.Rate <> 0 Then
-                ' Percent tells whether Rate is a percentage or a direct multiplier.
+                ' Percent tells whether Rate is a percentage or a direct multiplier. The stored
+                ' Single rate is made Decimal first, so the wages keep their cents.
                 If objLocalityRateInfo.Percent Then
-                    dblLocality_Tax = Convert.ToSingle(dblWages) * (objLocalityRateInfo.Rate / 100)
+                    dblLocality_Tax = dblWages * (CDec(objLocalityRateInfo.Rate) / 100)
                 Else
-                    dblLocality_Tax = Convert.ToSingle(dblWages) * objLocalityRateInfo.Rate
+                    dblLocality_Tax = dblWages * CDec(objLocalityRateInfo.Rate)
                 End If
             End If
         End If
