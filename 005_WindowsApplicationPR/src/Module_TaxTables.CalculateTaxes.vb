@@ -198,7 +198,7 @@ Partial Module Module_TaxTables
         Try
             'READ THE MINIMUM WAGE FILE
             Dim assem As Assembly = Assembly.GetExecutingAssembly()
-            Dim strm As Stream = assem.GetManifestResourceStream(strFileName)
+            Using strm As Stream = assem.GetManifestResourceStream(strFileName)
             ' If the resource is missing, the result is 0 and no message is shown.
             If Not IsNothing(strm) Then
                 nsm.AddNamespace("mws", "http://mws.example/xsd")
@@ -219,12 +219,13 @@ Partial Module Module_TaxTables
                         ' Items taking effect later in the year overwrite earlier ones, so
                         ' SetupItems must be listed in ascending Effective order. An item still in
                         ' the future leaves the earlier amount in place.
-                        If Now.ToShortDateString > dtEffDate Then
+                        If Now.ToShortDateString >= dtEffDate Then
                             dblMinimumWage = Decimal.Parse(xml_node.Attributes("Amount").Value)
                         End If
                     End If
                 Next xml_node
             End If
+            End Using
 
             GetMinimumWage = FormatNumber(dblMinimumWage, 2)
 
@@ -283,7 +284,7 @@ Partial Module Module_TaxTables
 
             '2. READ THE XML FILE AND LOAD IT TO XMLDOCUMENT
             Dim assem As Assembly = Assembly.GetExecutingAssembly()
-            Dim strm As Stream = assem.GetManifestResourceStream(strFileName)
+            Using strm As Stream = assem.GetManifestResourceStream(strFileName)
 
             'FEDERAL, FICA, MEDICARE
             'STATE
@@ -293,6 +294,7 @@ Partial Module Module_TaxTables
             ' A missing resource leaves strm as Nothing, so Load fails and the error handler
             ' returns 0.
             xml_doc.Load(strm)
+            End Using
 
             If Taxes = CalculatedTaxes.FederalIncome Then
                 'CALCULATE FEDERAL DEDUCTION
@@ -378,7 +380,7 @@ Partial Module Module_TaxTables
         Try
             '2. READ THE XML FILE AND LOAD IT TO XMLDOCUMENT
             Dim assem As Assembly = Assembly.GetExecutingAssembly()
-            Dim strm As Stream = assem.GetManifestResourceStream(strFileName)
+            Using strm As Stream = assem.GetManifestResourceStream(strFileName)
 
             'FEDERAL, FICA, MEDICARE
             'STATE
@@ -386,6 +388,7 @@ Partial Module Module_TaxTables
             nsm.AddNamespace("mws", "http://mws.example/xsd")
             xml_doc = New XmlDocument(nt)
             xml_doc.Load(strm)
+            End Using
 
             Select Case eMaxLimit
                 Case Module_Calculation.enumTypeMaxWages.FILINGSTATUS_MARRIED_WITHHOLD
