@@ -107,12 +107,12 @@ Partial Module Module_TaxTables
 
         dblDependencyAmount = LA_GetDependencyCredits(xml_doc, nsm, 1, strFileStatus)
 
-        ' Below the credit, 1.85% of the per-period amount is used. Otherwise 1.65% of the part
-        ' above the credit is used.
+        ' Below the credit, 1.85% of the per-period amount is used. Otherwise 1.85% of the credit
+        ' plus 1.65% of the part above the credit is used.
         If (dblTotalTaxWithheld < dblDependencyAmount) Then
             dblTotalTaxWithheld = 0.0185 * CDbl(dblTotalTaxWithheld / intPayPeriods)
         Else
-            dblTotalTaxWithheld = 0.0165 * CDbl((dblTotalTaxWithheld - dblDependencyAmount) / intPayPeriods)
+            dblTotalTaxWithheld = (0.0185 * CDbl(dblDependencyAmount / intPayPeriods)) + (0.0165 * CDbl((dblTotalTaxWithheld - dblDependencyAmount) / intPayPeriods))
         End If
 
         ' The result is 1.85% of period wages, plus the bracket tax, less the exemption reduction,
@@ -178,7 +178,7 @@ Partial Module Module_TaxTables
         Dim dblCreditAmount As Decimal = 0
         Dim strSQL As String = String.Empty
 
-        strSQL = "/STATERATES/TABLE[@STATERATEID='" & intTableID & "']/TAXCLASS/FILING_STATUS[@FS_STATUS='" & strMaritalStatus
+        strSQL = "/STATERATES/TABLE[@STATERATEID='" & intTableID & "']/TAXCLASS/FILING_STATUS[@FS_STATUS='" & strMaritalStatus & "']"
         Dim nl As System.Xml.XmlNodeList = xml_doc.SelectNodes(strSQL, nsm)
         Dim n As System.Xml.XmlNode
         ' When several nodes match, the last CREDIT_AMOUNT is kept. If none match, 0 is returned.
