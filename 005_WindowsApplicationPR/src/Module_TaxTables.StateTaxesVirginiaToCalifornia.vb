@@ -144,7 +144,7 @@ Partial Module Module_TaxTables
             dblCreditAmount = dblBaseAllowance - dblPartiallyExempt
         End If
 
-        UT_CalculateStateTax = FormatNumber(dblExemptionAmount - dblCreditAmount, 0)
+        UT_CalculateStateTax = FormatNumber(Math.Max(dblExemptionAmount - dblCreditAmount, 0D), 0)
 
     End Function
 
