@@ -359,7 +359,7 @@ Partial Module Module_TaxTables
 
             Select Case strMaritalStatus
                 Case "M4", "SM", "MP"
-                    dblSurtaxGross = GetTaxRate(xml_doc, nsm, 4, "1018", "331", strStateTaxDE, False)
+                    dblSurtaxGross = GetTaxRate(xml_doc, nsm, 4, "1026", "331", strStateTaxDE, False)
 
                 Case Else
                     dblSurtaxGross = GetTaxRate(xml_doc, nsm, 4, "1026", strMaritalStatus, strStateTaxDE, False)
