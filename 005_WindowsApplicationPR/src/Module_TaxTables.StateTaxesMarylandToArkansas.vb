@@ -192,10 +192,10 @@ Partial Module Module_TaxTables
             ' count.
             dblWithholding = dblWithholding - GetExemptionAllowance(xml_doc, nsm, 1, strFilingStatus)
 
-            ' Head of Family (1) counts the first two exemptions as non-dependents, other statuses
-            ' only the first. Four exemptions give 2 dependent allowances for status 1 and 3 for
-            ' the rest.
-            If intFilingStatus = 1 Then
+            ' Married Filing Jointly counts the first two exemptions as non-dependents, other
+            ' statuses only the first. Four exemptions give 2 dependent allowances for joint filers
+            ' and 3 for the rest.
+            If strFilingStatus = "Married Filing Jointly" Then
                 If intStateExempt > 2 Then
                     dblWithholding = dblWithholding - (GetExemptionAllowance(xml_doc, nsm, 1, "Dependent Allowance") * (intStateExempt - 2))
                 End If
@@ -232,11 +232,11 @@ Partial Module Module_TaxTables
         If (dblWages) < FormatNumber((MA_GetStateLimit(xml_doc, nsm, 0) / intNumberOfPayPeriodsPerYear), 0) And intStateExempt > 0 Then
             'Do nothing.
         Else
-            ' Subtracts whichever is larger, FICA or the fixed 2,000, from period wages.
+            ' Subtracts whichever is smaller, FICA or the fixed 2,000, from period wages.
             If dblAnnualExempt < dblFICA Then
-                dblWithholding = dblWages - dblFICA
-            Else
                 dblWithholding = dblWages - dblAnnualExempt
+            Else
+                dblWithholding = dblWages - dblFICA
             End If
 
             If intStateExempt > 0 Then
@@ -288,8 +288,8 @@ Partial Module Module_TaxTables
         If (dblWages) < FormatNumber((MA_GetStateLimit(xml_doc, nsm, 0) / intNumberOfPayPeriodsPerYear), 0) And intStateExempt > 0 Then
             'Do nothing.
         Else
-            ' This branch subtracts the smaller of the fixed 2,000 and FICA, the reverse of
-            ' MA_CalculateStateTax, which subtracts the larger.
+            ' This branch subtracts the smaller of the fixed 2,000 and FICA, as
+            ' MA_CalculateStateTax does.
             If dblAnnualExempt < dblFICA Then
                 dblWithholding = dblWages - dblAnnualExempt
             Else
