@@ -368,7 +368,7 @@ Partial Module Module_TaxTables
         Dim nodeList As XmlNodeList = xml_doc.SelectNodes(strXPath, nsm)
         ' If several nodes match, the last one read wins.
         For Each node As XmlNode In nodeList
-            GetEstimatedDeduction = Decimal.Parse(node.Attributes("").Value)
+            GetEstimatedDeduction = Decimal.Parse(node.Attributes("").Value) * intAllowances
         Next
     End Function
 
