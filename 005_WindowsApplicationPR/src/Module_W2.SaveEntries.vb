@@ -17,9 +17,6 @@ Partial Module Module_W2
             Dim r As Object = Nothing
 
 
-            ' Earlier rows for the year are removed before any insert, so running this again for
-            ' the same year replaces the rows instead of adding to them.
-            Call DeletePrevEntires_W2(strYear)
 
             ' Fetched once, since every employee in the run shares the same year's limit.
             Dim decEmployerSSTaxLimit As Decimal = GetEmployerSocialSecurityTaxLimit(strYear)
@@ -74,6 +71,11 @@ Partial Module Module_W2
                                 r.SS_Tax = FormatNumber(decEmployerSSTaxLimit, -1)
                             Else
                                 r.SS_Tax = FormatNumber(alEmployeesW2Info(i).SS_Tax, 2)
+                            End If
+                            If decEmployerSSTaxLimit < alEmployeesW2Info(i).Add_SS_Tax Then
+                                r.Additional_SS_Tax = FormatNumber(decEmployerSSTaxLimit, 2)
+                            Else
+                                r.Additional_SS_Tax = FormatNumber(alEmployeesW2Info(i).Add_SS_Tax, 2)
                             End If
                         Else
                             ' The additional amount alone is over the limit, so regular tax is
@@ -157,10 +159,10 @@ Partial Module Module_W2
 
                 ' For these four items the code goes through GetStateSDIDescription, and the
                 ' amount is saved only when a code is present. A nonzero amount with a Nothing
-                ' code raises an exception on ToString, which stops the whole batch.
+                ' code is skipped like one with an empty code.
                 If Not IsNothing(alEmployeesW2Info(i).AllocatedTips) Then
                     If alEmployeesW2Info(i).AllocatedTips <> 0 Then
-                        If alEmployeesW2Info(i).AllocatedTips_str.ToString.Length <> 0 Then
+                        If Not IsNothing(alEmployeesW2Info(i).AllocatedTips_str) AndAlso alEmployeesW2Info(i).AllocatedTips_str.ToString.Length <> 0 Then
                             r.AllocatedTips_str = GetStateSDIDescription(alEmployeesW2Info(i).AllocatedTips_str.ToString)
                             r.AllocatedTips = FormatNumber(alEmployeesW2Info(i).AllocatedTips, 2)
                         End If
@@ -169,7 +171,7 @@ Partial Module Module_W2
 
                 If Not IsNothing(alEmployeesW2Info(i).EmployerSponsoredHealthCoverage) Then
                     If alEmployeesW2Info(i).EmployerSponsoredHealthCoverage <> 0 Then
-                        If alEmployeesW2Info(i).EmployerSponsoredHealthCoverage_str.ToString.Length <> 0 Then
+                        If Not IsNothing(alEmployeesW2Info(i).EmployerSponsoredHealthCoverage_str) AndAlso alEmployeesW2Info(i).EmployerSponsoredHealthCoverage_str.ToString.Length <> 0 Then
                             r.EmployerSponsoredHealthCoverage_str = GetStateSDIDescription(alEmployeesW2Info(i).EmployerSponsoredHealthCoverage_str.ToString)
                             r.EmployerSponsoredHealthCoverage = FormatNumber(alEmployeesW2Info(i).EmployerSponsoredHealthCoverage, 2)
                         End If
@@ -178,7 +180,7 @@ Partial Module Module_W2
 
                 If Not IsNothing(alEmployeesW2Info(i).Distribution_Health_Savings) Then
                     If alEmployeesW2Info(i).Distribution_Health_Savings <> 0 Then
-                        If alEmployeesW2Info(i).Distribution_Health_Savings_str.ToString.Length <> 0 Then
+                        If Not IsNothing(alEmployeesW2Info(i).Distribution_Health_Savings_str) AndAlso alEmployeesW2Info(i).Distribution_Health_Savings_str.ToString.Length <> 0 Then
                             r.Distribution_Health_Savings_str = GetStateSDIDescription(alEmployeesW2Info(i).Distribution_Health_Savings_str.ToString)
                             r.Distribution_Health_Savings = FormatNumber(alEmployeesW2Info(i).Distribution_Health_Savings, 2)
                         End If
@@ -187,7 +189,7 @@ Partial Module Module_W2
 
                 If Not IsNothing(alEmployeesW2Info(i).NonQualified_Deferred_Compensation) Then
                     If alEmployeesW2Info(i).NonQualified_Deferred_Compensation <> 0 Then
-                        If alEmployeesW2Info(i).NonQualified_Deferred_Compensation_str.ToString.Length <> 0 Then
+                        If Not IsNothing(alEmployeesW2Info(i).NonQualified_Deferred_Compensation_str) AndAlso alEmployeesW2Info(i).NonQualified_Deferred_Compensation_str.ToString.Length <> 0 Then
                             r.NonQualified_Deferred_Compensation_str = GetStateSDIDescription(alEmployeesW2Info(i).NonQualified_Deferred_Compensation_str.ToString)
                             r.NonQualified_Deferred_Compensation = FormatNumber(alEmployeesW2Info(i).NonQualified_Deferred_Compensation, 2)
                         End If
@@ -276,6 +278,10 @@ Partial Module Module_W2
                 ' Only queued here. Nothing reaches the database until SubmitChanges.
                 dc.PR_W2Information.InsertOnSubmit(r)
             Next
+            ' Earlier rows for the year are removed before any insert, so running this again for
+            ' the same year replaces the rows instead of adding to them.
+            Call DeletePrevEntires_W2(strYear)
+
             ' All rows are written in a single submit, so an exception before this point means
             ' none of this run's rows are inserted.
             dc.SubmitChanges()
