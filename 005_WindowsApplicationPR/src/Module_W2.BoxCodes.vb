@@ -101,9 +101,9 @@ Partial Module Module_W2
         ' Set once any state goes past the two main slots.
         myEmployeeW2Info.blnAUX = True
 
-        ' A one-element array is taken as the starting list. ReDim to index 0 keeps its length and
+        ' A one-element array with an empty slot 0 is taken as the starting list. ReDim to index 0 keeps its length and
         ' value, slot 0 gets this code, and the amount is added to what that slot already holds.
-        If arrStates.Length = 1 Then
+        If arrStates.Length = 1 AndAlso String.IsNullOrEmpty(arrStates(0)) Then
             ReDim Preserve arrStates(0)
             ReDim Preserve arrWages(0)
             ReDim Preserve arrTaxes(0)
