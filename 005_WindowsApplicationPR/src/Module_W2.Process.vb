@@ -550,7 +550,7 @@ Partial Module Module_W2
                                                             End Select
                                                         End If
 
-                                                        If (arrNJDescriptionInfo(0)("SDITaxable") AndAlso Not arrSickInfo(0)("PayrollVacCashOut")) And arrMiscDescriptionInfo(intChangeCounter)("DateTimeIn") = "NJ" Then
+                                                        If (arrNJDescriptionInfo(0)("SDITaxable") AndAlso arrSickInfo(0)("PayrollVacCashOut")) And arrMiscDescriptionInfo(intChangeCounter)("DateTimeIn") = "NJ" Then
                                                             If Not IsNothing(objW2Info.Box14_Code_1) AndAlso objW2Info.Box14_Code_1 = "NJ SDI" Then
                                                                 objW2Info.Box14_1 = CDec(objW2Info.Box14_1 + arrMiscDescriptionInfo(intChangeCounter)("HourAmt"))
                                                             Else
@@ -591,7 +591,7 @@ Partial Module Module_W2
                                                                 Case objW2Info.Box12_Code_C
                                                                     objW2Info.Box12_C = CDec(objW2Info.Box12_C + Math.Abs(arrMiscDescriptionInfo(intChangeCounter)("HourAmt")))
                                                                 Case objW2Info.Box12_Code_D
-                                                                    objW2Info.Box12_D = CDec(objW2Info.Box12_D + arrMiscDescriptionInfo(intChangeCounter)("HourAmt"))
+                                                                    objW2Info.Box12_D = CDec(objW2Info.Box12_D + Math.Abs(arrMiscDescriptionInfo(intChangeCounter)("HourAmt")))
                                                                 Case Else
                                                                     AddNewCodeForBox12(objW2Info, arrSickInfo(0)("W2Code").ToString().ToUpper(), CDec(Math.Abs(arrMiscDescriptionInfo(intChangeCounter)("HourAmt"))))
                                                             End Select
