@@ -126,7 +126,7 @@ Partial Module Module_W2
             dtx.SubmitChanges()
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
