@@ -54,8 +54,7 @@ Partial Module Module_WA
                             Case True
                                 strDeduction = CStr(lstResults(iCounter1).IdDescription)
                                 ' Wages(0) expects a matching pay type. If none exists, the
-                                ' exception ends the loop, and only the rows already added are
-                                ' kept.
+                                ' exception ends the loop and its message is shown.
                                 Dim Wages As Object = (From st In lstPayType Where st.IdDescription = strDeduction).ToList
                                 ' A null SpecialEmpType is treated as False. Both branches add the
                                 ' same amounts.
@@ -79,6 +78,7 @@ Partial Module Module_WA
             End If
 
         Catch ex As Exception
+            Call AMEMessageBoxShow(0, ex.Message)
 
         End Try
 
