@@ -50,6 +50,7 @@ Partial Module Module_WA
             db.SubmitChanges()
 
         Catch ex As Exception
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 
