@@ -40,6 +40,9 @@ Partial Module Module_WA
             ' becomes 4.94.
             Return FormatNumber(decIndustrialInsurance, 2)
         Catch ex As Exception
+            Dim formError As New ErrorForm
+            formError.g_strTextMSG = "Industrial insurance for item " & strRiskClassCode & " could not be calculated: " & ex.Message
+            formError.ShowDialog()
             Return Nothing
         End Try
     End Function
@@ -68,6 +71,9 @@ Partial Module Module_WA
 
             Return FormatNumber(decIndustrialInsurance, 2)
         Catch ex As Exception
+            Dim formError As New ErrorForm
+            formError.g_strTextMSG = "Employer industrial insurance for item " & strRiskClassCode & " could not be calculated: " & ex.Message
+            formError.ShowDialog()
             Return Nothing
         End Try
     End Function
