@@ -67,8 +67,8 @@ Module Module_WI
 									strAddr2 = IIf(Not IsDBNull(dtRows(0)(3)), dtRows(0)(3), "")
 									strHFID = "RecipientID = " & drReader("ISBS_RecipientID").ToString
 									dtGrantRows = dtContributions.Select(strHFID, "EncounterDate, ResolutionNumber")
-									' Column 62 sets the December flag only when it is not null.
-									If Not IsDBNull(dtRows(0)(62)) Then blnDecember = CType(dtRows(0)(62), Boolean)
+									' Column 62 sets the December flag; a null value leaves it False.
+									blnDecember = Not IsDBNull(dtRows(0)(62)) AndAlso CType(dtRows(0)(62), Boolean)
 									' An empty selection has an upper bound of -1, so the loop is
 									' skipped and the total stays zero.
 									For dtGrantIndex As Integer = 0 To dtGrantRows.GetUpperBound(0)
@@ -122,6 +122,7 @@ Module Module_WI
 						Loop
 					End Using
 				Catch ex As Exception
+					AMEMessageBoxShow(0, ex.Message)
 				Finally
 					dbConnection.Close()
 				End Try
