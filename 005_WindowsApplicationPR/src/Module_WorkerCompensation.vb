@@ -68,10 +68,10 @@ Module Module_WorkerCompensation
                 Try
                     Using reader As SqlCeDataReader = cmd.ExecuteReader()
                         While reader.Read()
-                            strCalWorker = "ssn = '" & reader.Item("ssn").ToString
+                            strCalWorker = "ssn = '" & reader.Item("ssn").ToString & "'"
                             SSNRows = ssnData.Select(strCalWorker)
                             If SSNRows.Length <> 0 Then
-                                strCalWorker = "timecard_ssn = '" & reader.Item("ssn").ToString
+                                strCalWorker = "timecard_ssn = '" & reader.Item("ssn").ToString & "'"
                                 ' Cards must be in date order, because a line break happens
                                 ' wherever consecutive cards differ in rate. Another order would
                                 ' split or merge segments differently.
@@ -330,7 +330,7 @@ Module Module_WorkerCompensation
                 "FROM WorkerCal INNER JOIN" & vbCrLf &
                 "                      WorkerCalXEmployment ON WorkerCal.workcal_index = WorkerCalXEmployment.workcal_index INNER JOIN" & vbCrLf &
                 "                      WorkerEmployment ON WorkerCalXEmployment.employee_id = WorkerEmployment.employee_id" & vbCrLf &
-                "WHERE WorkerCal.Workcal_date >= @StartDate And WorkerCal.Workcal_date <= @EndDate AND WorkerCal.state = @State' AND department_id = @DepartmentID" & vbCrLf &
+                "WHERE WorkerCal.Workcal_date >= @StartDate And WorkerCal.Workcal_date <= @EndDate AND WorkerCal.state = @State AND department_id = @DepartmentID" & vbCrLf &
                 "group by week_no_year" & vbCrLf &
                 "order by startCalDate"
         timeCardData = QueryDatabaseForTable("timeCard", strCal)
@@ -351,10 +351,10 @@ Module Module_WorkerCompensation
                 Try
                     Using reader As SqlCeDataReader = cmd.ExecuteReader()
                         While reader.Read()
-                            strCalWorker = "ssn = '" & reader.Item("ssn").ToString
+                            strCalWorker = "ssn = '" & reader.Item("ssn").ToString & "'"
                             SSNRows = ssnData.Select(strCalWorker)
                             If SSNRows.Length <> 0 Then
-                                strCalWorker = "timecard_ssn = '" & reader.Item("ssn").ToString
+                                strCalWorker = "timecard_ssn = '" & reader.Item("ssn").ToString & "'"
                                 ' Cards must stay in date order, because a new line starts
                                 ' wherever consecutive cards differ in rate.
                                 TimecardRows = timeCardData.Select(strCalWorker, "timecard_date ASC")
@@ -423,10 +423,10 @@ Module Module_WorkerCompensation
                                                 decGroupLifeHours = 0
                                                 blnNightDiff = False
                                                 strEmployee = ""
-                                                If IsNothing(TimecardRows(l).Item(12)) Then
+                                                If IsNothing(TimecardRows(l).Item("rate")) Then
                                                     decRate = 0.0
                                                 Else
-                                                    decRate = CDec(TimecardRows(l).Item(12).ToString)
+                                                    decRate = CDec(TimecardRows(l).Item("rate").ToString)
                                                 End If
                                             End If
                                         End If
@@ -451,19 +451,19 @@ Module Module_WorkerCompensation
                                         If blnNightDiff Then
                                             If TimecardRows(l).Item(19) = 1 Then
                                                 If TimecardRows(l).Item(6) <> 0 Or TimecardRows(l).Item(7) <> 0 Or TimecardRows(l).Item(8) Then
-                                                    If TimecardRows(l).Item(9) = 0 Then
+                                                    If TimecardRows(l).Item(10) = 0 Then
                                                         decRegular += ConvertMinutesToRateHours(CDec(TimecardRows(l).Item(6)))
                                                         decOT += ConvertMinutesToRateHours(CDec(TimecardRows(l).Item(7)))
                                                         decDoubletimeOT += ConvertMinutesToRateHours(CDec(TimecardRows(l).Item(8)))
                                                     Else
-                                                        decRegular += FormatNumber(TimecardRows(l).Item(6) / TimecardRows(l).Item(9), -1)
-                                                        decOT += FormatNumber(TimecardRows(l).Item(7) / (TimecardRows(l).Item(9) * 1.5), -1)
-                                                        decDoubletimeOT += FormatNumber(TimecardRows(l).Item(8) / (TimecardRows(l).Item(9) * 2), -1)
+                                                        decRegular += FormatNumber(TimecardRows(l).Item(6) / TimecardRows(l).Item(10), -1)
+                                                        decOT += FormatNumber(TimecardRows(l).Item(7) / (TimecardRows(l).Item(10) * 1.5), -1)
+                                                        decDoubletimeOT += FormatNumber(TimecardRows(l).Item(8) / (TimecardRows(l).Item(10) * 2), -1)
                                                     End If
 
-                                                    decTotalEarnings += TimecardRows(l).Item(6)
-                                                    decMuniWithheld += TimecardRows(l).Item(7)
-                                                    decPercentageWithheld += TimecardRows(l).Item(8)
+                                                    decTotalEarnings += TimecardRows(l).Item(11)
+                                                    decMuniWithheld += TimecardRows(l).Item(12)
+                                                    decPercentageWithheld += TimecardRows(l).Item(13)
                                                     ' Overtime is divided by 1.5 and double-time by 2 to
                                                     ' give straight time: 400 + 60 + 40 = 500 for 400,
                                                     ' 90 and 80.
@@ -473,8 +473,18 @@ Module Module_WorkerCompensation
                                                     decEmployeeTotal += TimecardRows(l).Item(11)
                                                 End If
                                             Else
-                                                decTotalEarnings += TimecardRows(l).Item(11)
-                                                decEmployeeTotal += TimecardRows(l).Item(11)
+                                                If TimecardRows(l).Item(6) <> 0 Or TimecardRows(l).Item(7) <> 0 Or TimecardRows(l).Item(8) Then
+                                                    decRegular += ConvertMinutesToRateHours(CDec(TimecardRows(l).Item(6)))
+                                                    decOT += ConvertMinutesToRateHours(CDec(TimecardRows(l).Item(7)))
+                                                    decDoubletimeOT += ConvertMinutesToRateHours(CDec(TimecardRows(l).Item(8)))
+                                                    decTotalEarnings += TimecardRows(l).Item(11)
+                                                    decMuniWithheld += TimecardRows(l).Item(12)
+                                                    decPercentageWithheld += TimecardRows(l).Item(13)
+                                                    decEmployeeTotal += TimecardRows(l).Item(6) + TimecardRows(l).Item(7) / 1.5 + TimecardRows(l).Item(8) / 2
+                                                Else
+                                                    decTotalEarnings += TimecardRows(l).Item(11)
+                                                    decEmployeeTotal += TimecardRows(l).Item(11)
+                                                End If
                                             End If
                                         End If
                                     Next
