@@ -216,8 +216,9 @@ Class NJ_927_20
 
 
         Dim sf As New StringFormat
+        Dim rm_Image1 As Image = Nothing
         Try
-            Dim rm_Image1 As Image = CType(My.Resources.Resources._20_NJ927, Bitmap)
+            rm_Image1 = CType(My.Resources.Resources._20_NJ927, Bitmap)
             ' The form image is drawn first and covers the whole page, so every value drawn after
             ' it lands on top of the form.
             C1PdfDocument1.DrawImage(rm_Image1, C1PdfDocument1.PageRectangle)
@@ -382,6 +383,12 @@ Class NJ_927_20
             If System.IO.File.Exists(strFileNamePDF) Then
                 My.Computer.FileSystem.DeleteFile(strFileNamePDF)
             End If
+            If rm_Image1 IsNot Nothing Then
+                rm_Image1.Dispose()
+            End If
+            sf.Dispose()
+            reportFont.Dispose()
+            reportFont1.Dispose()
         End Try
     End Sub
 
