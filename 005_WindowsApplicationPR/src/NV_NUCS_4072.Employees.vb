@@ -124,9 +124,9 @@ Partial Class NV_NUCS_4072
                     If sngTipsWage > 0 Or sngWages > 0 Then
                         intEmployeeCount += 1
 
-                        ' At most 8 rows are written. The totals add only the rows written here,
+                        ' At most 7 rows are written. The totals add only the rows written here,
                         ' while intEmployeeCount keeps counting every qualifying employee.
-                        If C1FlexGrid.Rows.Count < 8 Then
+                        If C1FlexGrid.Rows.Count < 7 Then
                             C1FlexGrid.Rows.Add()
                             ' An empty identifier leaves the cell blank without calling
                             ' StringDecrypt.
@@ -155,6 +155,7 @@ Partial Class NV_NUCS_4072
             TextBox21.Text = FormatNumber(sngTotalWage, 2)
             TextBox22.Text = FormatNumber(sngTotalTipsWage, 2)
         Catch ex As Exception
+            AMEMessageBoxShow(0, ex.Message)
         End Try
 
     End Sub
