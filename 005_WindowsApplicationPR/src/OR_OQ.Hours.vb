@@ -59,7 +59,9 @@ Partial Class OR_OQ
                 Return total_VacationsHours
             Catch ex As Exception
 
-                ' Any failure returns 0, the same result as a quarter with no hours.
+                ' A failure is shown to the user, so 0 hours are not taken for a quarter with no
+                ' hours.
+                MsgBox(ex.Message)
                 Return 0
 
             End Try
