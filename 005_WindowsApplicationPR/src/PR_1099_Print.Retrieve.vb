@@ -37,16 +37,16 @@ Partial Class PR_1099_Print
             C1FlexGrid1.DataSource = dblist
 
             ' Column indexes follow the field order in the Select above, so reordering fields
-            ' shifts each caption.
-            C1FlexGrid1.Cols(1).Caption = "Select"
+            ' shifts each caption. The print and double-click code read the Id from column 1 and
+            ' the tick from column 2.
+            C1FlexGrid1.Cols(1).Caption = "Id"
             C1FlexGrid1.Cols(1).Visible = False
-            C1FlexGrid1.Cols(2).Caption = "Employee Code"
-            C1FlexGrid1.Cols(3).Caption = "Vendor Name"
-            C1FlexGrid1.Cols(4).Caption = "1099 Type"
-            C1FlexGrid1.Cols(5).Caption = "Total Amount"
-            C1FlexGrid1.Cols(6).Caption = "Vendor ID"
-            C1FlexGrid1.Cols(7).Caption = "Id"
-            C1FlexGrid1.Cols(7).Visible = False
+            C1FlexGrid1.Cols(2).Caption = "Select"
+            C1FlexGrid1.Cols(3).Caption = "Employee Code"
+            C1FlexGrid1.Cols(4).Caption = "Vendor Name"
+            C1FlexGrid1.Cols(5).Caption = "1099 Type"
+            C1FlexGrid1.Cols(6).Caption = "Total Amount"
+            C1FlexGrid1.Cols(7).Caption = "Vendor ID"
             With C1FlexGrid1.Cols(6)
                 .DataType = GetType(Decimal)
                 ' N3 shows 1234.5 as 1,234.500.
