@@ -57,12 +57,12 @@ Partial Friend Class PR_1099_Print
         Dim rgn As RectangleF = C1PdfDocument1.PageRectangle
         Dim strFormat As New StringFormat
         Dim sm As New WELSANOR.MainSecurityManager
+        Dim db As MyDatabaseContext = Nothing
         Try
             ' Text is centred vertically in a 25-high band, so each Y gives the top of the band
             ' and the text sits about 12 points below it.
             strFormat.LineAlignment = StringAlignment.Center
             strFormat.Alignment = StringAlignment.Near
-            Dim db As MyDatabaseContext
             db = New MyDatabaseContext(Utility.g_strConnectionString)
             Dim id As PR_EmployeeInfo
             Dim row As Object
@@ -112,7 +112,7 @@ Partial Friend Class PR_1099_Print
                             ' Only this variant gets no background on added pages. The Case Else
                             ' selection never loads an image, so its pages stay blank apart from
                             ' the text.
-                            If CStr(Utility.g_SelectedForm) <> "Form_1099_NEC_Corrected_26" Then
+                            If imgPayroll IsNot Nothing AndAlso CStr(Utility.g_SelectedForm) <> "Form_1099_NEC_Corrected_26" Then
                                 C1PdfDocument1.DrawImage(imgPayroll, C1PdfDocument1.PageRectangle)
                             End If
 
@@ -340,6 +340,9 @@ Partial Friend Class PR_1099_Print
             ' The message shows the exception text. Nothing is retried, and the rows after the
             ' failing one are not printed.
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(408500) & ex.Message, vbExclamation + vbOKOnly, g_MSGText)
+        Finally
+            ' The font and the form image stay: the caller saves the document after this returns.
+            If db IsNot Nothing Then db.Dispose()
         End Try
 
     End Sub
