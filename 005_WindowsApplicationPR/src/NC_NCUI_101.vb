@@ -155,11 +155,12 @@ Class NC_NCUI_101
         Dim xRate As Single = 0.725, yRate As Single = 0.715
         Dim rec As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As StringFormat = New StringFormat()
+        Dim tmpImage As Image = Nothing, tmpImage2 As Image = Nothing
 
         Try
 
             'draw the image on the first page
-            Dim tmpImage As Image = My.Resources.ncui101
+            tmpImage = My.Resources.ncui101
             ' The background goes down first so the strings drawn after it land on top.
             C1PdfDocument1.DrawImage(tmpImage, C1PdfDocument1.PageRectangle)
             sf.LineAlignment = StringAlignment.Center
@@ -298,7 +299,7 @@ Class NC_NCUI_101
                 Page = 2
                 TabControl1.SelectedIndex = 1
                 C1PdfDocument1.NewPage()
-                Dim tmpImage2 As Image = My.Resources.ncui101b
+                tmpImage2 = My.Resources.ncui101b
                 C1PdfDocument1.DrawImage(tmpImage2, C1PdfDocument1.PageRectangle)
                 sf.LineAlignment = StringAlignment.Center
                 sf.Alignment = StringAlignment.Near
@@ -409,6 +410,10 @@ Class NC_NCUI_101
             ' Any drawing, parsing or saving error ends up here. The Finally still runs.
             MsgBox("NC_NCUI_101:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
+            If tmpImage IsNot Nothing Then tmpImage.Dispose()
+            If tmpImage2 IsNot Nothing Then tmpImage2.Dispose()
+            tfont.Dispose()
+            tfont1.Dispose()
             ' The Exists check covers a Save that failed before the file was written.
             If IO.File.Exists(fName) Then
                 My.Computer.FileSystem.DeleteFile(fName)
