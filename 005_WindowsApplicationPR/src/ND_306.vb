@@ -82,13 +82,14 @@ Friend Class ND_306
         xRate = 0.725
         yRate = 0.715
         Dim objTrimRect As RectangleF = C1PdfDocument1.PageRectangle
+        Dim objImage As Bitmap = Nothing
         Try
             ' Box locations move with the panel's scroll, so scroll back to the top first or every
             ' field prints offset.
             If C1PictureBox1.Bounds.Location.Y < 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim objImage As Bitmap = My.Resources.Resources.ND_306
+            objImage = My.Resources.Resources.ND_306
             C1PdfDocument1.DrawImage(objImage, C1PdfDocument1.PageRectangle)
             stFormat.LineAlignment = StringAlignment.Center
             stFormat.Alignment = StringAlignment.Near
@@ -144,6 +145,7 @@ Friend Class ND_306
             ' This runs after the viewer call returns and also on failure, so the PDF is never
             ' left in the company folder.
             If File.Exists(strPDFSourecFile) Then My.Computer.FileSystem.DeleteFile(strPDFSourecFile)
+            If objImage IsNot Nothing Then objImage.Dispose()
         End Try
     End Sub
 
