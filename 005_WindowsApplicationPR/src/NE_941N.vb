@@ -109,13 +109,13 @@ Friend Class NE_941N
 
         Dim rcText As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat()
+        Dim imgTmp As Image = Nothing
 
         Try
             ' Child Location values shift by the scroll offset, so the panel is scrolled to the
             ' top first. Otherwise every printed field would be placed too high.
             If C1PictureBox1.Bounds.Location.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
-            Dim imgTmp As Image
             imgTmp = My.Resources.NE_941N
             ' The scanned form fills the whole page, and the text below is drawn over it.
             C1PdfDocument1.DrawImage(imgTmp, C1PdfDocument1.PageRectangle)
@@ -251,6 +251,7 @@ Friend Class NE_941N
         Finally
             ' This runs whether or not saving or viewing failed, so the temporary PDF does not
             ' outlive the call.
+            If imgTmp IsNot Nothing Then imgTmp.Dispose()
             If IO.File.Exists(fileName) Then
                 My.Computer.FileSystem.DeleteFile(fileName)
             End If
