@@ -133,6 +133,7 @@ Friend Class NE_UI11T
         r = C1PdfDocument1.PageRectangle
 
         Dim sff As New StringFormat()
+        Dim bmp As Image = Nothing
 
         Try
             ' Force to scroll to the left-top corner
@@ -140,7 +141,7 @@ Friend Class NE_UI11T
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim bmp As Image = My.Resources.NE_UI11T
+            bmp = My.Resources.NE_UI11T
             C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 
             ' Each value is centered vertically in a 25-high box that starts at the scaled top of
@@ -241,6 +242,10 @@ Friend Class NE_UI11T
             If IO.File.Exists(strPhysicalName) Then
                 My.Computer.FileSystem.DeleteFile(strPhysicalName)
             End If
+            If bmp IsNot Nothing Then bmp.Dispose()
+            sff.Dispose()
+            NewFont.Dispose()
+            BoldNewFont.Dispose()
         End Try
 
     End Sub
