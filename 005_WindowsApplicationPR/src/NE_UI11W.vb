@@ -60,8 +60,8 @@ Class NE_UI11W
         ' Only the on-screen value. The PDF prints pageLineCtr in this spot instead.
         TextBox5.Text = "1"
         ' Total pages is the row count divided by 11, rounded up: 22 rows give 2 pages and 23 give
-        ' 3. With zero rows this gives 0, although one page is still printed.
-        TextBox6.Text = IIf(nRow Mod 11 = 0, nRow / 11, Int(nRow / 11) + 1)
+        ' 3. With zero rows this gives 1, the one page that is still printed.
+        TextBox6.Text = IIf(nRow > 0 AndAlso nRow Mod 11 = 0, nRow / 11, Int(nRow / 11) + 1)
 
     End Sub
 
@@ -97,6 +97,7 @@ Class NE_UI11W
         Dim totalTaxableWage As Decimal = 0
 
         Dim pageLineCtr As Integer = 1
+        Dim pic As Image = Nothing
         Try
             ' Inside a scrolled panel, child locations are relative to the visible area and go
             ' negative. Scrolling back to the top keeps every Location below measured from the
@@ -106,7 +107,7 @@ Class NE_UI11W
             End If
 
             '================== Draw background ============================
-            Dim pic As Image = My.Resources.NE_UI11W
+            pic = My.Resources.NE_UI11W
             C1PdfDocument1.DrawImage(pic, C1PdfDocument1.PageRectangle)
 
             fmt.LineAlignment = StringAlignment.Center
@@ -280,6 +281,9 @@ Class NE_UI11W
             If File.Exists(strPDFFileName) Then
                 My.Computer.FileSystem.DeleteFile(strPDFFileName)
             End If
+            If pic IsNot Nothing Then pic.Dispose()
+            myFont12.Dispose()
+            myFont10.Dispose()
         End Try
 
     End Sub
