@@ -157,8 +157,8 @@ Partial Friend Class IN_UC_5A
             Next
             Dim iTotal As Integer = C1FlexGrid1.Rows.Count
             ' Pages hold 25 rows, rounded up. For example, 26 rows give 2 pages, 50 rows give
-            ' 2, and an empty grid gives 0.
-            TextBox10.Text = IIf(iTotal Mod 25 = 0, iTotal / 25, Int(iTotal / 25) + 1)
+            ' 2, and an empty grid gives 1, the one page that is still printed.
+            TextBox10.Text = IIf(iTotal > 0 AndAlso iTotal Mod 25 = 0, iTotal / 25, Int(iTotal / 25) + 1)
             TextBox12.Text = FormatNumber(sngCheckAmountTotal, 2)
             TextBox13.Text = FormatNumber(sngCheckAmountTotal, 2)
             ' This counts grid rows, which means only employees with taxable wages above zero.
