@@ -82,7 +82,7 @@ Friend Class NE_W_3N
         Dim dblAdjustHeight As Single = 0.71
         Dim pageReact As RectangleF = C1PdfDocument1.PageRectangle
         Dim strFormat As StringFormat = New StringFormat()
-        Dim Form As Image
+        Dim Form As Image = Nothing
 
         Try
             Dim r As New Rectangle(C1PictureBox1.Bounds.Location, C1PictureBox1.Bounds.Size)
@@ -227,6 +227,9 @@ Friend Class NE_W_3N
             ' This runs on failure too, so a failed save or viewer call leaves no temp file
             ' behind.
             If File.Exists(strPrintedFilePath) Then My.Computer.FileSystem.DeleteFile(strPrintedFilePath)
+            If Form IsNot Nothing Then Form.Dispose()
+            printFont.Dispose()
+            smallFont.Dispose()
         End Try
     End Sub
 
