@@ -148,9 +148,8 @@ Partial Class NH_NHES
         Dim decTOTAL As Decimal = 0
 
         Dim intCurrentPage As Integer = 1
+        Dim image1 As Image = Nothing, image2 As Image = Nothing
         Try
-
-            Dim image1 As Image
 
             ' A negative Y means the picture has scrolled up. The text positions below come from
             ' control Locations, which move when the panel scrolls.
@@ -274,7 +273,6 @@ Partial Class NH_NHES
 
                 C1PdfDocument1.NewPage()
 
-                Dim image2 As Image
                 ' This image is reused for every continuation page.
                 image2 = My.Resources.NH_NHES_p2
                 C1PdfDocument1.DrawImage(image2, C1PdfDocument1.PageRectangle)
@@ -432,6 +430,8 @@ Partial Class NH_NHES
             If IO.File.Exists(strFile) Then
                 My.Computer.FileSystem.DeleteFile(strFile)
             End If
+            If image1 IsNot Nothing Then image1.Dispose()
+            If image2 IsNot Nothing Then image2.Dispose()
         End Try
 
     End Sub
