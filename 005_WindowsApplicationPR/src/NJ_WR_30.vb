@@ -37,14 +37,15 @@ Friend Class NJ_WR_30
         Try
             Dim strReportParameters As String = String.Empty
 
-            Dim printForm As New PR_ReportC1PrintDocument
-            printForm.fgTemp1 = C1FlexGrid1
-            g_ReportIndex = 91
-            strReportParameters = c1DateEdit1.Text & " - " & C1DateEdit2.Text & "(주간)"
-            g_strReportParameters = strReportParameters
+            Using printForm As New PR_ReportC1PrintDocument
+                printForm.fgTemp1 = C1FlexGrid1
+                g_ReportIndex = 91
+                strReportParameters = c1DateEdit1.Text & " - " & C1DateEdit2.Text & "(주간)"
+                g_strReportParameters = strReportParameters
 
-            If printForm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            End If
+                If printForm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                End If
+            End Using
         Catch ex As Exception
             MsgBox("인쇄 중 오류가 발생하였습니다." & vbCr & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
@@ -56,8 +57,8 @@ Friend Class NJ_WR_30
 
     Private Sub NJ_WR_30_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview lets the form see Enter before the focused control, so Enter moves focus like
-        ' Tab.
-        If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
+        ' Tab. The two date boxes move focus themselves on Enter, so they are left out here.
+        If e.KeyCode = Keys.Enter AndAlso Not (ActiveControl Is c1DateEdit1 OrElse ActiveControl Is C1DateEdit2) Then SendKeys.Send("{TAB}")
     End Sub
 
     Private Sub c1DateEdit1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles c1DateEdit1.KeyPress
@@ -74,7 +75,7 @@ Friend Class NJ_WR_30
     Private Sub C1DateEdit2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DateEdit2.KeyPress
         If Asc(e.KeyChar) = 13 Then
             If IsDate(C1DateEdit2.Text) Then
-                If CInt((IsDate(c1DateEdit1.Text))) < CInt((IsDate(C1DateEdit2.Text))) Then
+                If IsDate(c1DateEdit1.Text) AndAlso CDate(C1DateEdit2.Text) < CDate(c1DateEdit1.Text) Then
                     C1DateEdit2.Value = c1DateEdit1.Value
                     SendKeys.Send("{TAB}")
                     RetrieveWR_30_Infomation(C1FlexGrid1, c1DateEdit1.Value, C1DateEdit2.Value) 'Format그리드;
