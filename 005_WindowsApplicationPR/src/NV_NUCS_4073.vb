@@ -140,6 +140,7 @@ Class NV_NUCS_4073
             TextBox13.Text = FormatNumber(_TotalGrpPay, 2)
             TextBox12.Text = FormatNumber(_TotalSUI, 2)
         Catch ex As Exception
+            MsgBox("Error:" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub ActPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrint.Click
@@ -166,9 +167,10 @@ Class NV_NUCS_4073
         Dim _sngRatioH As Single = 0.715
         Dim _recNext As RectangleF = C1PdfDocument1.PageRectangle
         Dim _strFormat As New StringFormat
+        Dim _imgBmp As Image = Nothing
         Try
             ' One bitmap is drawn full-page here and again on every new page.
-            Dim _imgBmp As Image = My.Resources.NV_nucs_4073
+            _imgBmp = My.Resources.NV_nucs_4073
             C1PdfDocument1.DrawImage(_imgBmp, C1PdfDocument1.PageRectangle)
             _strFormat.LineAlignment = StringAlignment.Center
             _strFormat.Alignment = StringAlignment.Near
@@ -248,7 +250,7 @@ Class NV_NUCS_4073
                 ' = 742.1 for row 19.
                 _recNext.Y = startY + (TextBox8.Location.Y * _sngRatioH) + (_intOff * _intCou)
                 _recNext.X = startX + (TextBox8.Location.X * _sngRatioW)
-                C1PdfDocument1.DrawString(C1FlexGrid1.Item(_intI2, 1).ToString, _objLargeFont, Brushes.Black, _recNext, _strFormat)
+                C1PdfDocument1.DrawString(C1FlexGrid1.Item(_intI2, 1) & "", _objLargeFont, Brushes.Black, _recNext, _strFormat)
                 _recNext.X = startX + (TextBox9.Location.X * _sngRatioW)
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(_intI2, 2).ToString, _objLargeFont, Brushes.Black, _recNext, _strFormat)
                 _recNext = New RectangleF(startX, startY, 70, 25)
@@ -284,6 +286,7 @@ Class NV_NUCS_4073
             MsgBox("Error:" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             Exit Sub
         Finally
+            If _imgBmp IsNot Nothing Then _imgBmp.Dispose()
             If (System.IO.File.Exists(_strCurrentFile)) Then
                 My.Computer.FileSystem.DeleteFile(_strCurrentFile)
             End If
