@@ -219,7 +219,7 @@ Partial Class IN_UC_5A
                     headerArea.X = StartX + TextBox15.Location.X * ImgHeight
                     ' In column 1 text, "AM" is replaced by "~@~" and "PM" by " -" before
                     ' printing. Column 2 prints as is, and column 3 is formatted as an amount.
-                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 1).ToString.Replace("AM", "~@~").Replace("PM", " -"), dFont, Brushes.Black, headerArea, sf)
+                    C1PdfDocument1.DrawString((C1FlexGrid1.Item(i, 1) & "").Replace("AM", "~@~").Replace("PM", " -"), dFont, Brushes.Black, headerArea, sf)
 
                     headerArea.X = StartX + TextBox16.Location.X * ImgHeight
                     C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 2).ToString, dFont, Brushes.Black, headerArea, sf)
@@ -243,7 +243,7 @@ Partial Class IN_UC_5A
 
                     headerArea.Y = StartY + TextBox22.Location.Y * ImgWidth + (RowHeight * ntstart)
                     headerArea.X = StartX + TextBox22.Location.X * ImgHeight
-                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 1).ToString.Replace("AM", "~@~").Replace("PM", " -"), dFont, Brushes.Black, headerArea, sf)
+                    C1PdfDocument1.DrawString((C1FlexGrid1.Item(i, 1) & "").Replace("AM", "~@~").Replace("PM", " -"), dFont, Brushes.Black, headerArea, sf)
 
                     headerArea.X = StartX + TextBox23.Location.X * ImgHeight
                     C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 2).ToString, dFont, Brushes.Black, headerArea, sf)
