@@ -746,7 +746,7 @@ Partial Class FL_RT6_RT6A_27
                     ' Columns 1 to 4 go on the employee's first line and column 5 at its right;
                     ' column 6 goes at the right of the second line. Column 1 loses its dashes,
                     ' and columns 2 to 4 are upper-cased.
-                    C1PdfDocument1.DrawString(Me.C1FlexGrid1.Item(lngCount, 1).ToString.Replace("-", ""), prnFont1, Brushes.Black, recF, fmt)
+                    C1PdfDocument1.DrawString((Me.C1FlexGrid1.Item(lngCount, 1) & "").Replace("-", ""), prnFont1, Brushes.Black, recF, fmt)
                     recF.X = intOffset1 + intX2ndBlock
                     C1PdfDocument1.DrawString(Me.C1FlexGrid1.Item(lngCount, 2).ToString.ToUpper, prnFont1, Brushes.Black, recF, fmt)
                     recF.X = intOffset1 + intX3rdBlock
