@@ -262,7 +262,7 @@ Friend Class RI_TX17
 
                 rect.Y = top + TextBox22.Location.Y * yrate + Top_Diff * RowNumber
                 rect.X = Left + TextBox22.Location.X * xrate
-                C1PdfDocument1.DrawString(C1FlexGrid1(x, 1).ToString, Font_10, Brushes.Black, rect, format)
+                C1PdfDocument1.DrawString(C1FlexGrid1(x, 1) & "", Font_10, Brushes.Black, rect, format)
 
                 rect.X = Left + TextBox26.Location.X * xrate
                 C1PdfDocument1.DrawString(C1FlexGrid1(x, 2).ToString.ToUpper, Font_10, Brushes.Black, rect, format)
