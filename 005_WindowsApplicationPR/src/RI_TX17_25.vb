@@ -318,9 +318,10 @@ Partial Class RI_TX17_25
                 rectf.Y = y + TextBox22.Location.Y * y_Ratio + (intMaxRecorterOfPage1 * intCurrentRow)
                 rectf.X = x + (TextBox22.Location.X * x_Ratio)
                 ' Grid columns 1, 2, 4 and 5 are drawn left-aligned, and column 3 right-aligned
-                ' below. A cell that is Nothing throws and silently ends the page. The document is
-                ' still saved with whatever was drawn.
-                C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 1).ToString, fntNormalText, Brushes.Black, rectf, sf)
+                ' below. Column 1 is empty for an employee without a number and prints blank; a
+                ' cell of the other columns that is Nothing throws and silently ends the page. The
+                ' document is still saved with whatever was drawn.
+                C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 1) & "", fntNormalText, Brushes.Black, rectf, sf)
                 rectf.X = x + (TextBox26.Location.X * x_Ratio)
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 2).ToString.ToUpper, fntNormalText, Brushes.Black, rectf, sf)
                 rectf.X = x + (TextBox24.Location.X * x_Ratio)
@@ -469,7 +470,7 @@ Partial Class RI_TX17_25
 
                 rectf.Y = y + intRectfYPosition + (intMaxRecorterOfPage1 * intCurrentRow)
                 rectf.X = x + 45
-                C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 1).ToString, fntNormalText, Brushes.Black, rectf, sf)
+                C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 1) & "", fntNormalText, Brushes.Black, rectf, sf)
                 rectf.X = x + 150
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 2).ToString.ToUpper, fntNormalText, Brushes.Black, rectf, sf)
                 rectf.X = x + 480
