@@ -44,10 +44,12 @@ Partial Class NY_NYS_45_19
         fmt = New StringFormat
 
         blnCopyDTL = CheckBox1.Checked
+        Dim img1 As System.Drawing.Image = Nothing
+        Dim img2 As System.Drawing.Image = Nothing
         Try
             C1PictureBox1.Focus()
 
-            Dim img1 As System.Drawing.Image = My.Resources.NY_NYS_45_1_19
+            img1 = My.Resources.NY_NYS_45_1_19
             ' The scanned page is drawn first so every later string renders on top of it.
             C1PdfDocument1.DrawImage(img1, C1PdfDocument1.PageRectangle)
 
@@ -322,7 +324,7 @@ Partial Class NY_NYS_45_19
             '
             C1PdfDocument1.NewPage()
             ' The background image must follow NewPage, or it would land on page one.
-            Dim img2 As System.Drawing.Image = My.Resources.NY_NYS_45_2_19
+            img2 = My.Resources.NY_NYS_45_2_19
             C1PdfDocument1.DrawImage(img2, C1PdfDocument1.PageRectangle)
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near
@@ -390,6 +392,10 @@ Partial Class NY_NYS_45_19
             If File.Exists(strPDFPath) Then
                 My.Computer.FileSystem.DeleteFile(strPDFPath)
             End If
+            If img1 IsNot Nothing Then img1.Dispose()
+            If img2 IsNot Nothing Then img2.Dispose()
+            objFontDefault.Dispose()
+            fontFooter.Dispose()
         End Try
 
     End Sub
