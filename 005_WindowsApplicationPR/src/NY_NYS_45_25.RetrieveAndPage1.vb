@@ -129,8 +129,8 @@ Partial Friend Class NY_NYS_45_25
     End Sub
     ''' <summary>
     ''' Draws the pages in order into one document, saves it under the company's Reports folder and
-    ''' waits for the viewer. The Finally block deletes the file and clears the document whether
-    ''' or not viewing succeeded.
+    ''' waits for the viewer. The Finally block deletes the file, clears the document and disposes
+    ''' what the pages drew with, whether or not viewing succeeded.
     ''' </summary>
     Private Sub ActPrint_Click(sender As System.Object, e As System.EventArgs) Handles ActPrint.Click
         C1PdfDocument1.Clear()
@@ -155,9 +155,18 @@ Partial Friend Class NY_NYS_45_25
                 My.Computer.FileSystem.DeleteFile(strFileName_temp)
             End If
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
 
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
+
     Private Sub PrintPage_1()
         Dim fntNormal As New Font("Courier New", 11)  'Normal text Font
         Dim fntNormal_2 As New Font("Courier New", 9)  'Normal text Font
@@ -180,9 +189,10 @@ Partial Friend Class NY_NYS_45_25
 
         intMultipleCopies = 2
 
-        ' Any failure while drawing is swallowed, so the page keeps whatever was drawn before it.
+        ' Any failure while drawing is passed on to ActPrint_Click, which reports it and saves no
+        ' partly drawn form.
+        Dim _img As Image = Nothing
         Try
-            Dim _img As Image
 
             ' A scrolled panel shifts child Location values. Resetting the scroll makes them match
             ' the form image again.
@@ -297,8 +307,12 @@ Partial Friend Class NY_NYS_45_25
             ' Shares TextBox17's column.
             rect.Y = y + TextBox18.Location.Y * decVScale
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox18.Text), 2).ToString.Replace(" ", ""), fntNormal, Brushes.Black, rect, sf)
-            rect.Y = y + TextBox19.Location.Y * decVScale
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox19.Text), 2).ToString.Replace(" ", ""), fntNormal, Brushes.Black, rect, sf)
+            ' Box 40 holds a note unless a figure is typed in it; only a figure is printed.
+            Dim dblBox40 As Double
+            If Double.TryParse(TextBox19.Text, dblBox40) Then
+                rect.Y = y + TextBox19.Location.Y * decVScale
+                C1PdfDocument1.DrawString(FormatNumber(dblBox40, 2).ToString.Replace(" ", ""), fntNormal, Brushes.Black, rect, sf)
+            End If
 
             ' Empty boxes are skipped, because Double.Parse on an empty string throws.
             If TextBox20.Text.Length > 0 Then
@@ -310,7 +324,8 @@ Partial Friend Class NY_NYS_45_25
                 C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox21.Text), 2).ToString.Replace(" ", ""), fntNormal, Brushes.Black, rect, sf)
             End If
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {_img, sf, fntNormal, fntNormal_2})
         End Try
     End Sub
 
