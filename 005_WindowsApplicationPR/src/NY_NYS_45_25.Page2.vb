@@ -40,6 +40,7 @@ Partial Friend Class NY_NYS_45_25
         Dim sf As New StringFormat
 
         Dim b_list As Boolean = CheckBox1.Checked
+        Dim imageToDraw As Image = Nothing
 
         Try
             Dim frm_location = C1PictureBox2.Bounds.Location
@@ -54,7 +55,6 @@ Partial Friend Class NY_NYS_45_25
 
 
             Dim imageFile As Bitmap
-            Dim imageToDraw As Image = Nothing
 
             Dim I_Year As Double = Val(Utility.g_Year)
             ' Only 2026 gets its own form image; every other year, including a non-numeric one
@@ -96,13 +96,15 @@ Partial Friend Class NY_NYS_45_25
 
             r.Y = y + (TextBox25.Location.Y * s_Indent_y)
             r.X = x + (TextBox25.Location.X * s_Indent_x)
-            ' Double.Parse throws on empty or non-numeric text; the empty Catch then ends drawing,
-            ' and every field after this one stays blank. FormatNumber gives two decimals with
-            ' grouping, e.g. 1234.5 becomes "1,234.50".
+            ' Double.Parse throws on empty or non-numeric text, which ends drawing and is reported
+            ' by ActPrint_Click. TextBox26, TextBox22 and TextBox23 hold the form's wording unless a
+            ' figure is typed in them, so they print only a figure. FormatNumber gives two
+            ' decimals with grouping, e.g. 1234.5 becomes "1,234.50".
+            Dim dblAmount As Double
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox25.Text), 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
             r.Y = y + (TextBox26.Location.Y * s_Indent_y)
             r.X = x + (TextBox26.Location.X * s_Indent_x)
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox26.Text), 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
+            If Double.TryParse(TextBox26.Text, dblAmount) Then C1PdfDocument1.DrawString(FormatNumber(dblAmount, 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
             r.Y = y + (TextBox27.Location.Y * s_Indent_y)
 
             ' X is not reset here, so this amount uses TextBox26's column; moving TextBox27
@@ -111,7 +113,7 @@ Partial Friend Class NY_NYS_45_25
 
             r.Y = y + (TextBox22.Location.Y * s_Indent_y)
 
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox22.Text), 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
+            If Double.TryParse(TextBox22.Text, dblAmount) Then C1PdfDocument1.DrawString(FormatNumber(dblAmount, 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
 
             r.Y = y + (TextBox28.Location.Y * s_Indent_y)
             r.X = x + (TextBox28.Location.X * s_Indent_x)
@@ -119,7 +121,7 @@ Partial Friend Class NY_NYS_45_25
             ' This amount and the ones below it keep TextBox28's column.
             r.Y = y + (TextBox23.Location.Y * s_Indent_y)
 
-            C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox23.Text), 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
+            If Double.TryParse(TextBox23.Text, dblAmount) Then C1PdfDocument1.DrawString(FormatNumber(dblAmount, 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
             r.Y = y + (TextBox24.Location.Y * s_Indent_y)
 
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox24.Text), 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
@@ -138,8 +140,8 @@ Partial Friend Class NY_NYS_45_25
                 C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox33.Text), 2).ToString.Replace("$", ""), C_T_newFont, Brushes.Black, r, sf)
             End If
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imageToDraw, sf, C_T_newFont, C_T_newFont_small})
         End Try
 
 
