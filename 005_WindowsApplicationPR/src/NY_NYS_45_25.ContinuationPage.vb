@@ -28,8 +28,9 @@ Partial Class NY_NYS_45_25
         Dim PageCount As Integer = 1
         ' Height of every text rectangle. Text is vertically centred inside it.
         Dim _PageHeight As Integer = 25
-        ' Any exception jumps to the empty Catch. Drawing stops where it failed, and the pages
-        ' drawn so far stay in the document.
+        ' Any exception is passed on to ActPrint_Click, which reports it and saves no partly
+        ' drawn form.
+        Dim cover As Image = Nothing
         Try
 
             ' Field positions come from control locations inside the scrolling panel. Scrolling
@@ -40,7 +41,6 @@ Partial Class NY_NYS_45_25
             End If
 
             C1PdfDocument1.NewPage()
-            Dim cover As Image = Nothing
             ' Only 2026 selects the newer image. Any other value, including text that Val reads as
             ' 0, falls back to the 25 image.
             Dim _Year = Val(Utility.g_Year)
@@ -149,8 +149,8 @@ Partial Class NY_NYS_45_25
 
             MyRect.Y = _To_PAge + (TextBox34.Location.Y * v_Factor)
             MyRect.X = _Fr_PAge + (TextBox34.Location.X * h_Factor)
-            ' Double.Parse throws on empty or non-numeric text. The Catch then ends output before
-            ' any later total or grid row is drawn.
+            ' Double.Parse throws on empty or non-numeric text, which ends output before any later
+            ' total or grid row is drawn.
             C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox34.Text), 2).ToString.Replace("12:00รพ", ""), MyFont, Brushes.Black, MyRect, sFormat)
 
             MyRect.X = _Fr_PAge + (TextBox61.Location.X * h_Factor)
@@ -325,7 +325,7 @@ Partial Class NY_NYS_45_25
                     MyRect.X = _Fr_PAge + (TextBox34.Location.X * h_Factor)
                     C1PdfDocument1.DrawString(FormatNumber(C1FlexGrid(i, 6), 2).Replace("12:00รพ", ""), MyFont, Brushes.Black, MyRect, sFormat)
                     ' The cell value is converted implicitly when added. A cell that will not
-                    ' convert throws, and the Catch ends output at this row.
+                    ' convert throws, which ends output at this row.
                     _HT_SUM = _HT_SUM + C1FlexGrid(i, 6)
 
                     MyRect.X = _Fr_PAge + (TextBox61.Location.X * h_Factor)
@@ -349,8 +349,30 @@ Partial Class NY_NYS_45_25
                     ' check at the top of the loop.
                     ii = ii + 1
                 Next
+                ' The last continuation page gets the subtotals of its own rows too.
+                If PageCount > 1 Then
+                    MyRect = New RectangleF(_Fr_PAge, _To_PAge, 70, _PageHeight)
+                    sFormat.Alignment = StringAlignment.Far
+
+                    MyRect.Y = _To_PAge + (TextBox34.Location.Y * v_Factor)
+                    MyRect.X = _Fr_PAge + (TextBox34.Location.X * h_Factor)
+                    C1PdfDocument1.DrawString(FormatNumber(_HT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                    MyRect.X = _Fr_PAge + (TextBox61.Location.X * h_Factor)
+                    C1PdfDocument1.DrawString(FormatNumber(_RX_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                    MyRect.X = _Fr_PAge + (TextBox62.Location.X * h_Factor)
+                    C1PdfDocument1.DrawString(FormatNumber(_FIT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                    MyRect.X = _Fr_PAge + (TextBox75.Location.X * h_Factor)
+                    C1PdfDocument1.DrawString(FormatNumber(_ASIST_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                    MyRect.X = _Fr_PAge + (TextBox76.Location.X * h_Factor)
+                    C1PdfDocument1.DrawString(FormatNumber(_TRAVEL_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+                End If
             End If
-        Catch ex As Exception
+        Finally
+            m_PrintResources.Add(cover)
         End Try
 
 
