@@ -35,7 +35,7 @@ Friend Class NY_NYS_45_ATT_19
         ' The temporary name depends only on the database path and company ID, so each print of
         ' the same company reuses and overwrites one file.
         Dim strN As String = g_strDatabasePath & g_strMyCompanyID & "TempFile"
-        Dim strTempExcelFile As String = strN & ".xls"
+        Dim strTempExcelFile As String = strN & ".pdf"
 
 
         Dim pl As Integer = 0
@@ -55,11 +55,12 @@ Friend Class NY_NYS_45_ATT_19
         ' The page-number slot shows nPageX, starting at 2 and rising by one per new page. The
         ' text of TextBox8 itself is never printed.
         Dim nPageX As Integer = 2
+        Dim Bmp As Image = Nothing
         Try
 
             ' The same bitmap is reused as the full-page background on every page added in the
             ' loop.
-            Dim Bmp As Image = My.Resources.NY_NYS_45_ATT_19
+            Bmp = My.Resources.NY_NYS_45_ATT_19
             Me.C1PdfDocument1.DrawImage(Bmp, C1PdfDocument1.PageRectangle)
 
             f.LineAlignment = StringAlignment.Center
@@ -366,6 +367,9 @@ Friend Class NY_NYS_45_ATT_19
             If File.Exists(strTempExcelFile) Then
                 My.Computer.FileSystem.DeleteFile(strTempExcelFile)
             End If
+            If Bmp IsNot Nothing Then Bmp.Dispose()
+            myFont8.Dispose()
+            myFont10.Dispose()
         End Try
 
     End Sub
