@@ -50,7 +50,7 @@ Friend Class NJ_W_3M
 
         Dim PictureBackground, filename As String
         PictureBackground = g_strDatabasePath & g_strMyCompanyID & "PAY_ORG_13"
-        filename = PictureBackground & "\" & "W_2_State.jpg"
+        filename = PictureBackground & "\" & "W_2_State.pdf"
         'do not change value
         Dim iLeft As Integer = 0
         Dim iTop As Integer = 0
@@ -61,8 +61,8 @@ Friend Class NJ_W_3M
         Dim OB_Pos2 As Single = 0.715
         Dim rctPage As RectangleF = C1PdfDocument1.PageRectangle
         Dim strfmt As New StringFormat()
+        Dim img As Image = Nothing
         Try
-            Dim img As Image
             img = My.Resources.NJ_W_3M
             ' The form image is drawn first so the values written after it appear on top.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
@@ -148,6 +148,10 @@ Friend Class NJ_W_3M
             If System.IO.File.Exists(filename) Then
                 My.Computer.FileSystem.DeleteFile(filename)
             End If
+            If img IsNot Nothing Then img.Dispose()
+            normalFont.Dispose()
+            SmallFont.Dispose()
+            TopicCompany.Dispose()
         End Try
 
     End Sub
