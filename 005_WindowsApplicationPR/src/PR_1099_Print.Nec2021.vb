@@ -125,7 +125,7 @@ Partial Class PR_1099_Print
                         i = 0
                         C1PdfDocument1.NewPage()
                         text_print_rect = New RectangleF(x, y, 1000, 25)
-                        If Utility.g_SelectedForm <> eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(408668) Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle) 'print form 
+                        If img IsNot Nothing AndAlso Utility.g_SelectedForm <> eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(408668) Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle) 'print form 
                     End If
                     text_print_rect.Y = y + 17 + ((x_offset) * i)
                     text_print_rect.X = x + 173
