@@ -99,6 +99,7 @@ Module Module_RI
                         strName = IIf(Not IsDBNull(dr3(0).Item(2)), dr3(0).Item(2), "") 'Name
                         strABC = "IdEmployee = " + employeeInfoReader("EMPNO").ToString
                         dr4 = dtEmployeeInfoTable.Select(strABC, "PayDate Desc")
+                        bClaimWarranty = False
                         If Not IsDBNull(dr3(0).Item(62)) Then
                            bClaimWarranty = dr3(0).Item(62)
                         End If
