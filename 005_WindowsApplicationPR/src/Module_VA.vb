@@ -93,7 +93,7 @@ Module Module_VA
 
                     Using dr
                         While dr.Read() = True
-                            strFilter = "Account = '" & dr.Item("MasterAccount").ToString
+                            strFilter = "Account = '" & dr.Item("MasterAccount").ToString & "'"
 
                             'Get the chart information
                             dtrChart = dtChart.Select(strFilter)
@@ -107,12 +107,13 @@ Module Module_VA
                                     ProductCode = IIf(Not IsDBNull(dtrChart(0).Item(2)), dtrChart(0).Item(2), "")
                                     strCoopName = IIf(Not IsDBNull(dtrChart(0).Item(3)), dtrChart(0).Item(3), "")
 
-                                    strFilter = "ProductCode = '" & dr.Item("MasterAccount").ToString
+                                    strFilter = "ProductCode = '" & dr.Item("MasterAccount").ToString & "'"
 
                                     'Get the transcode from the transcode table
                                     dtrTrans = dtTrans.Select(strFilter, "EntryDate")
 
 
+                                    blnTPVA50 = False
                                     If Not IsDBNull(dtrChart(0).Item(62)) Then
                                         blnTPVA50 = dtrChart(0).Item(62)
                                     End If
@@ -184,7 +185,7 @@ Module Module_VA
                     End Using
 
                 Catch expError As Exception
-
+                    AMEMessageBoxShow(0, expError.Message)
                 Finally
                     ' Close the connection.
                     cn.Close()
