@@ -76,6 +76,20 @@ Public Class SchoolDistrictReportDatesTests
     End Sub
 
     <Fact>
+    Public Sub ListsTheChecksFederalWages()
+        AddCheck(co.AddEmployee("101", "Lee", "OH", 25D, 40), #6/30/2026#)
+
+        Dim wages As Object = Nothing
+        EnterDates(#4/1/2026#, #6/30/2026#, Sub(s, failure)
+                                                Assert.Null(failure)
+                                                wages = s.C1FlexGrid1(1, 4)
+                                            End Sub)
+
+        ' The pay line is found under its own pay type, so its wages count.
+        Assert.Equal(1000D, CDec(wages))
+    End Sub
+
+    <Fact>
     Public Sub EnterWithBothDatesEmpty_DoesNotFail()
         Dim screenFailure As Exception = New Exception("the screen was not reached")
         EnterDates(Nothing, Nothing, Sub(s, failure) screenFailure = failure)
