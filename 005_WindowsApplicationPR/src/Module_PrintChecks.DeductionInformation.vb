@@ -11,11 +11,11 @@ Private Function GetDedInformation(ByRef lstData As List(Of CheckDedInformationS
             Dim qryDed As Object
             Dim rowDed As PR_DeductionInformation
             Dim blnAnyData As Boolean
-            ' Every deduction used on any non-voided check of this employee in the range, so one
-            ' missing from this check still gets a row.
+            ' Every deduction used on a non-voided check of this employee in the range up to this
+            ' one, so one missing from this check still gets a row.
             Dim lstDeduc = (From d In db.PR_DeductionInformation
                             Join c In db.Main_CheckRegister On d.PostID Equals c.Id
-                            Where CDate(c.CheckDate) >= datDate1 And CDate(c.CheckDate) <= datDate2 And c.IdEmployee.Equals(employeeID) And Not c.CheckVoid
+                            Where CDate(c.CheckDate) >= datDate1 And CDate(c.CheckDate) <= datDate2 And c.IdEmployee.Equals(employeeID) And c.Id <= CDbl(id) And Not c.CheckVoid
                             Select d.IdDescription, d.PR_Descriptions.Description Distinct).ToList
             For i = 0 To lstDeduc.Count - 1
                 blnAnyData = False
