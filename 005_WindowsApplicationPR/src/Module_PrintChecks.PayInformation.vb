@@ -17,7 +17,7 @@ Partial Module Module_PrintChecks
                                        datDate1 As Date,
                                        datDate2 As Date) As Boolean
         Try
-            Dim dbUtility As New MyDatabaseContext(g_strConnectionString)
+            Using dbUtility As New MyDatabaseContext(g_strConnectionString)
             Dim blnHaveReg As Boolean = False
 
             ' Every earning description the employee had on a non-voided check of type 2 in the
@@ -135,6 +135,7 @@ Partial Module Module_PrintChecks
                 End If
             Next
             GetPayInformation = True
+            End Using
         Catch ex As Exception
             GetPayInformation = False
         End Try
