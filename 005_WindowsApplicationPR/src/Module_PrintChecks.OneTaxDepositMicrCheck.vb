@@ -182,7 +182,7 @@ Partial Module Module_PrintChecks
         End If
 
         Try
-            Dim MyCheckPrinting As New MyDatabaseContext(g_strConnectionString)
+            Using MyCheckPrinting As New MyDatabaseContext(g_strConnectionString)
 
             Dim SearchBusinessInfo = From col In MyCheckPrinting.Main_BusinessInfo
                                      Where col.BusinessID = g_strMyCompanyID
@@ -520,6 +520,7 @@ Partial Module Module_PrintChecks
 
                 End Using
             End If
+            End Using
         Catch ex As Exception
             ' Every failure inside the Try ends here. The caller gets no signal that printing
             ' failed.
