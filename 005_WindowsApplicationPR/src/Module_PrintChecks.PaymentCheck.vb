@@ -57,12 +57,12 @@ Partial Module Module_PrintChecks
 
         Dim strPayrollNote As String = String.Empty
         Dim strCheckNbr As String = String.Empty
-        ' The month/day/year string is parsed in the invariant culture, so it reads as the first
-        ' of December whatever the machine's culture. The year always
-        ' comes from datFirstDay, whatever datLastDay is.
-        Dim datCalendar As Date = Date.Parse("12/1/" & datFirstDay.Year, System.Globalization.CultureInfo.InvariantCulture)
+        ' The start is the latest first of December on or before datFirstDay. Its year comes
+        ' from datFirstDay, whatever datLastDay is.
+        Dim datCalendar As Date = New Date(If(datFirstDay.Month = 12, datFirstDay.Year, datFirstDay.Year - 1), 12, 1)
         Dim objBitMapSignature As Image = Nothing
-        Dim objImageSignature As Image
+        Dim objImageSignature As Image = Nothing
+        Dim stream As Stream = Nothing
 
         Const wthSignature As Single = 80
         Const htgSignature As Single = 20
@@ -78,7 +78,7 @@ Partial Module Module_PrintChecks
         If Len(ImagePDF_OfficialCheck4FilePath) Then
             ' The name must match the full embedded manifest resource name exactly. The image
             ' fills the whole page and is drawn before any text, so the text lands on top of it.
-            Dim stream As Stream = System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(ImagePDF_OfficialCheck4FilePath)
+            stream = System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(ImagePDF_OfficialCheck4FilePath)
             objImageSignature = Image.FromStream(stream)
             C1PdfDocument1.DrawImage(objImageSignature, C1PdfDocument1.PageRectangle)
 
@@ -90,6 +90,9 @@ Partial Module Module_PrintChecks
                 C1PdfDocument1.DrawImage(objBitMapSignature, rectSignature)
             End If
         End If
+
+        Dim DrawFont As System.Drawing.Font = Nothing, CheckDateFont As System.Drawing.Font = Nothing, _
+        NameFont As System.Drawing.Font = Nothing, NoteFont As System.Drawing.Font = Nothing
 
         ' Any exception shows a message and saves nothing, and the Finally block still runs.
         Try
@@ -189,9 +192,6 @@ Partial Module Module_PrintChecks
             Const sngFontSize As Single = 11
             Const sngFontSizeSmall As Single = 9
 
-            Dim DrawFont As System.Drawing.Font, CheckDateFont As System.Drawing.Font, _
-            NameFont As System.Drawing.Font, NoteFont As System.Drawing.Font
-
             DrawFont = New Font(strFont, sngFontSize)
             CheckDateFont = New Font(strFont, sngFontSizeSmall)
             NameFont = New Font(strFont, sngFontSize, (FontStyle.Bold))
@@ -248,12 +248,10 @@ Partial Module Module_PrintChecks
                             If blnPrintedEmployeePayStub Then
                                 C1PdfDocument1.NewPage()
 
-                                ' The background and signature belong to each page, so they are
-                                ' drawn again on every new page, and drawn first so that the text
-                                ' lands on top of them.
+                                ' The background (read once, above) and signature belong to each
+                                ' page, so they are drawn again on every new page, and drawn first
+                                ' so that the text lands on top of them.
                                 If Len(ImagePDF_OfficialCheck4FilePath) Then
-                                    Dim stream As Stream = System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(ImagePDF_OfficialCheck4FilePath)
-                                    objImageSignature = Image.FromStream(stream)
                                     C1PdfDocument1.DrawImage(objImageSignature, C1PdfDocument1.PageRectangle)
                                     If m_PrintSignature Then
                                         C1PdfDocument1.DrawImage(objBitMapSignature, rectSignature)
@@ -660,7 +658,7 @@ Partial Module Module_PrintChecks
                             If blnSuppressSSN Then
                             Else
                                 If drEmployee2.Length Then
-                                    strPayrollNote = objMSM.StringDecrypt(drEmployee2(0)("Name1"), g_MSGText)
+                                    strPayrollNote = objMSM.StringDecrypt(drEmployee2(0)("SSN"), g_MSGText)
                                     C1PdfDocument1.DrawString("XX" + (Right(strPayrollNote, 4)), CheckDateFont, Brushes.Black, rectFarm3, sfFarm3)
                                 End If
                             End If
@@ -686,7 +684,7 @@ Partial Module Module_PrintChecks
                             If blnSuppressSSN Then
                             Else
                                 If drEmployee2.Length Then
-                                    strPayrollNote = objMSM.StringDecrypt(drEmployee2(0)("Name1"), g_MSGText)
+                                    strPayrollNote = objMSM.StringDecrypt(drEmployee2(0)("SSN"), g_MSGText)
                                     C1PdfDocument1.DrawString("XX" + (Right(strPayrollNote, 4)), CheckDateFont, Brushes.Black, rectFarm3, sfFarm3)
                                 End If
                             End If
@@ -849,6 +847,12 @@ Partial Module Module_PrintChecks
         Catch ex As Exception
             MsgBox("PrintPayrollChecks Problem - " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
+            If DrawFont IsNot Nothing Then DrawFont.Dispose()
+            If CheckDateFont IsNot Nothing Then CheckDateFont.Dispose()
+            If NameFont IsNot Nothing Then NameFont.Dispose()
+            If NoteFont IsNot Nothing Then NoteFont.Dispose()
+            If objImageSignature IsNot Nothing Then objImageSignature.Dispose()
+            If stream IsNot Nothing Then stream.Dispose()
             ' This runs on success and on failure, so the fixed temp file never outlives the call.
             If File.Exists(PDFFile) Then
                 My.Computer.FileSystem.DeleteFile(PDFFile)
