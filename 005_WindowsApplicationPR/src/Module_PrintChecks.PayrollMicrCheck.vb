@@ -494,11 +494,11 @@ Partial Module Module_PrintChecks
                                         recPrint.Y = intTopMarginVertical + intHorizontalStepPayCodeCheck + 160
                                         ' Mid(..., 1, 5) keeps at most the first five characters
                                         ' of that field. For example, a 10-character value prints
-                                        ' only its first 5.
-                                        strString = rcAddress(0)("") & "" & rcAddress(0)("") & "" & Mid(CStr(rcAddress(0)("")), 1, 5)
+                                        ' only its first 5, and a DBNull value prints as empty.
+                                        strString = rcAddress(0)("") & "" & rcAddress(0)("") & "" & Mid(rcAddress(0)("") & "", 1, 5)
                                         C1PdfDocument1.DrawString(strString, ItallicTimes8Font, Brushes.Black, recPrint, sgStandardCodeFont)
                                     Else
-                                        strString = rcAddress(0)("") & "" & rcAddress(0)("") & "" & Mid(CStr(rcAddress(0)("")), 1, 5)
+                                        strString = rcAddress(0)("") & "" & rcAddress(0)("") & "" & Mid(rcAddress(0)("") & "", 1, 5)
                                         C1PdfDocument1.DrawString(strString, ItallicTimes8Font, Brushes.Black, recPrint, sgStandardCodeFont)
                                     End If
                                 End If
