@@ -34,17 +34,17 @@ Partial Module Module_PrintChecks
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
         End If
         Try
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             ' The company details are read once and reused on every check. First throws if the
             ' company row is missing.
             Dim Obj = (From lst_Main_BusinessInfo In db.Main_BusinessInfo Where lst_Main_BusinessInfo.BusinessID = g_strMyCompanyID Select lst_Main_BusinessInfo.BusinessName, Line1 = lst_Main_BusinessInfo.Main_AddressInfo.Address1, Line2 = lst_Main_BusinessInfo.Main_AddressInfo.Address2, Line3 = String.Concat(lst_Main_BusinessInfo.Main_AddressInfo.City, ", ", lst_Main_BusinessInfo.Main_AddressInfo.State, " ", lst_Main_BusinessInfo.Main_AddressInfo.Zip)).First
             Dim lst_Main_CheckRegister = Nothing
             Dim lst_PR_TaxDepositPayeeInformation = Nothing
             If Obj IsNot Nothing Then
-                Dim regFont As New System.Drawing.Font(strFont, 11)
-                Dim AddressFont As New System.Drawing.Font(strFont, 9)
-                Dim boldFont As New System.Drawing.Font(strFont, 11, FontStyle.Bold)
-                Dim ItalicsFont As New System.Drawing.Font(strFont, 11, FontStyle.Italic)
+                Using regFont As New System.Drawing.Font(strFont, 11),
+                      AddressFont As New System.Drawing.Font(strFont, 9),
+                      boldFont As New System.Drawing.Font(strFont, 11, FontStyle.Bold),
+                      ItalicsFont As New System.Drawing.Font(strFont, 11, FontStyle.Italic)
                 Dim strCheckRegisterID As String = String.Empty
 
                 Dim strCheckAmount As String = String.Empty
@@ -81,6 +81,8 @@ Partial Module Module_PrintChecks
                                     Dim stream2 = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(strResourceName)
                                     Dim img = System.Drawing.Image.FromStream(stream2)
                                     C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+                                    img.Dispose()
+                                    stream2.Dispose()
                                 End If
                             End If
                             ' Each check resets the text box to 1000 wide and 25 high. With
@@ -272,7 +274,9 @@ Partial Module Module_PrintChecks
                 C1PdfDocument1.Save(strPDFFilename)
 
                 StartAndWaitProcess(strPDFFilename)
+                End Using
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox("ValidateFields error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
