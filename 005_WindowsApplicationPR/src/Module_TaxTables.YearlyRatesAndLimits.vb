@@ -51,7 +51,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Any enumType other than the three listed leaves the path empty. SelectNodes then
             ' throws and the Catch returns 0.
@@ -166,7 +168,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Same lookup rules as GetPreTaxLimit: last match wins, 0 when nothing matches or the
             ' read fails, and the value is rounded to two decimals.
@@ -230,7 +234,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Same node that GetPreTaxLimit reads for EmployeeSocialSecurityTaxLimit, with the
             ' same rules.
@@ -293,7 +299,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Same lookup and two-decimal rounding as GetPreTaxLimit; a rate with more than two
             ' decimals loses the rest.
@@ -356,7 +364,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Same lookup and two-decimal rounding as GetPreTaxLimit; a rate with more than two
             ' decimals loses the rest.
@@ -419,7 +429,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Same node that GetPreTaxLimit reads for EmployerFuileTaxLimit, with the same rules.
             strXMLNodePath = "//Employer/FutaTaxes/Limits/WageBase"
@@ -481,7 +493,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Same lookup and two-decimal rounding as GetPreTaxLimit; a rate with more than two
             ' decimals loses the rest.
@@ -544,7 +558,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' Same node that GetPreTaxLimit reads for EmployerSocialSecurityTaxLimit, with the
             ' same rules.
@@ -654,7 +670,9 @@ Partial Module Module_TaxTables
 
             ' Create the Xmldocument and load it from the file.
             Dim xmlDoc As New XmlDocument(nt)
-            xmlDoc.Load(inputStream)
+            Using inputStream
+                xmlDoc.Load(inputStream)
+            End Using
 
             ' married_filing_jointly, for example, gives
             ' "//Employee/HiMedicareTaxes/Rates/Rate[Code='5']".
