@@ -9,7 +9,7 @@ Partial Module Module_TaxTables
         Dim dblResult As Decimal = 0
         Dim strPath As String = String.Empty
 
-        strPath = "AmericanTaxTable/Tables/Table[@ID=" & CStr(intTableID) & "]/Tax[@MaritalStatus=" & strMaritalStatus
+        strPath = "AmericanTaxTable/Tables/Table[@ID=" & CStr(intTableID) & "]/Tax[@MaritalStatus='" & strMaritalStatus & "']"
 
         Dim resultNodes As Xml.XmlNodeList = xml_doc.SelectNodes(strPath, nsm)
 
@@ -28,7 +28,7 @@ Partial Module Module_TaxTables
         Dim dblResult As Decimal = 0
         Dim strPath As String = String.Empty
 
-        strPath = "AmericanTaxTable/Tables/Table[@ID=" & CStr(intTableID) & "]/Tax[@MaritalStatus=" & strMaritalStatus
+        strPath = "AmericanTaxTable/Tables/Table[@ID=" & CStr(intTableID) & "]/Tax[@MaritalStatus='" & strMaritalStatus & "']"
 
         Dim resultNodes As Xml.XmlNodeList = xml_doc.SelectNodes(strPath, nsm)
 
@@ -45,7 +45,7 @@ Partial Module Module_TaxTables
         Dim dblResult As Decimal = 0
         Dim strPath As String = String.Empty
 
-        strPath = "CaliforniaTaxTable/Tables/TaxBracket/PayPeriods/PayPeriod[@Name=""" & strPeriod & """]/Tax[@MaritalStatus=""" & strMaritalStatus
+        strPath = "CaliforniaTaxTable/Tables/TaxBracket/PayPeriods/PayPeriod[@Name=""" & strPeriod & """]/Tax[@MaritalStatus=""" & strMaritalStatus & """]"
 
         Dim resultNodes As Xml.XmlNodeList = xml_doc.SelectNodes(strPath, nsm)
 
