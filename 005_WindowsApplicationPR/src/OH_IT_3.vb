@@ -56,11 +56,12 @@ Friend Class OH_IT_3
         l_fltOffSetY = 0.71
         Dim rect As System.Drawing.RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As StringFormat = New StringFormat
+        Dim imageDataBlackAndWhite As System.Drawing.Image = Nothing
         Try
             With C1PdfDocument1
                 ' The form image is stretched over the whole page and drawn first, so the values
                 ' print on top of it.
-                Dim imageDataBlackAndWhite As System.Drawing.Image = My.Resources.OH_IT_3
+                imageDataBlackAndWhite = My.Resources.OH_IT_3
                 .DrawImage(imageDataBlackAndWhite, C1PdfDocument1.PageRectangle)
                 sf.LineAlignment = StringAlignment.Center
                 sf.Alignment = StringAlignment.Near
@@ -117,6 +118,10 @@ Friend Class OH_IT_3
             If System.IO.File.Exists(strFileName) Then
                 My.Computer.FileSystem.DeleteFile(strFileName)
             End If
+            sf.Dispose()
+            fontSmall.Dispose()
+            fontt.Dispose()
+            If imageDataBlackAndWhite IsNot Nothing Then imageDataBlackAndWhite.Dispose()
         End Try
 
     End Sub
