@@ -30,10 +30,6 @@ Friend Class OK_WTH10001
         Dim EndDate As DateTime = New DateTime(StartDate.Year, StartDate.Month + 2, 1)
         EndDate = EndDate.AddMonths(1).AddDays(-1)
 
-        ' ENDDT is always January 15 of the following year, so TextBox8 always shows "01".
-        Dim DT As DateTime = New DateTime(StartDate.Year, 1, 15)
-        Dim ENDDT As DateTime = DT.AddYears(1)
-
         Dim oCompanyInfo As Hashtable = New Hashtable
         RetrieveCompanyInfomation(oCompanyInfo)
         ' Each company value fills two boxes, one for the upper block and one for the lower block
@@ -55,10 +51,11 @@ Friend Class OK_WTH10001
         TextBox7.Text = oCompanyInfo(7)
         TextBox26.Text = TextBox7.Text
 
-        ' The two-digit year of the quarter end, for example 2024 gives "24".
+        ' The two-digit year and the month of the quarter end, for example quarter 2 of 2024
+        ' gives "24" and "06".
         TextBox2.Text = Format(EndDate, "yy")
         TextBox11.Text = TextBox2.Text
-        TextBox8.Text = Format(ENDDT, "MM")
+        TextBox8.Text = Format(EndDate, "MM")
         TextBox12.Text = TextBox8.Text
 
         TextBox25.Text = Now.ToShortDateString()
@@ -78,8 +75,7 @@ Friend Class OK_WTH10001
         TextBox17.Text = ""
         TextBox23.Text = ""
         TextBox18.Text = ""
-        ' The total is set once at load from the withheld tax alone. Later edits to the other
-        ' lines do not change it.
+        ' The total starts as the withheld tax alone; PrintReport adds the typed lines to it.
         TextBox24.Text = TextBox21.Text
         TextBox19.Text = TextBox21.Text
     End Sub
@@ -89,6 +85,13 @@ Friend Class OK_WTH10001
         PrintReport()
     End Sub
     Private Sub PrintReport()
+        ' The total is the withheld tax plus the two typed lines, as they stand when printing.
+        Dim decTotal As Decimal = 0
+        For Each tb As TextBox In {TextBox21, TextBox22, TextBox23}
+            If IsNumeric(tb.Text) Then decTotal += CDec(tb.Text)
+        Next
+        TextBox24.Text = FormatNumber(decTotal, 2)
+        TextBox19.Text = TextBox24.Text
         Dim fStd12 As Font = New Font("ＭＳ ゴシック", 12)
 
         C1PictureBox1.Focus()
@@ -109,12 +112,13 @@ Friend Class OK_WTH10001
         Dim fYtoTwip As Single = 0.715
         Dim rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim format As New StringFormat
+        Dim Img As Image = Nothing
         Try
             ' if document draws from previous cropped position the shift it
             If C1PictureBox1.Bounds.Location.Y < 0 Then _
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             ' draw bitmap object of the form into the file
-            Dim Img As Image = My.Resources.OK_WTH10001
+            Img = My.Resources.OK_WTH10001
             ' The scanned form is stretched over the whole page, so the scale factors only line up
             ' with this full-page placement.
             C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
@@ -267,6 +271,7 @@ Friend Class OK_WTH10001
             If File.Exists(pathName) Then
                 My.Computer.FileSystem.DeleteFile(pathName)
             End If
+            If Img IsNot Nothing Then Img.Dispose()
         End Try
     End Sub
 
