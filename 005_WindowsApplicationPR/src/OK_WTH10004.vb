@@ -52,6 +52,7 @@ Partial Class OK_WTH10004
 
         Dim content As RectangleF = C1PdfDocument1.PageRectangle
         Dim fmt As New StringFormat()
+        Dim formImage As Image = Nothing
 
         Try
             '먼저 picturebox1의 스크롤 위치가 0이 아니면서동시에 이를 0위치로 먼저 초기화
@@ -61,7 +62,8 @@ Partial Class OK_WTH10004
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
             ' The form image is drawn first so that the text drawn afterwards lands on top of it.
-            C1PdfDocument1.DrawImage(My.Resources.OK_WTH10004, C1PdfDocument1.PageRectangle)
+            formImage = My.Resources.OK_WTH10004
+            C1PdfDocument1.DrawImage(formImage, C1PdfDocument1.PageRectangle)
 
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near
@@ -117,6 +119,8 @@ Partial Class OK_WTH10004
         Finally
             ' Runs on success and failure alike, once StartAndWaitProcess has returned.
             If File.Exists(report) Then My.Computer.FileSystem.DeleteFile(report)
+            font.Dispose()
+            If formImage IsNot Nothing Then formImage.Dispose()
         End Try
     End Sub
 
