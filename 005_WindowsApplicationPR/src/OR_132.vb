@@ -60,8 +60,8 @@ Partial Friend Class OR_132
         ''Col. up right
         TextBox5.Text = "1"
         ' The page count is the row count divided by 20, rounded up. 45 rows give 3, 40 give 2,
-        ' and no rows give 0.
-        TextBox6.Text = CStr(IIf(l_intCount Mod 20 = 0, l_intCount / 20, Int(l_intCount / 20) + 1))
+        ' and no rows give 1, the one page that is still printed.
+        TextBox6.Text = CStr(IIf(l_intCount Mod 20 = 0 AndAlso l_intCount > 0, l_intCount / 20, Int(l_intCount / 20) + 1))
 
         ''Col 7 + Col. 8
         TextBox12.Text = FormatNumber(l_smlTotalAmount, 2)
