@@ -76,7 +76,7 @@ Partial Friend Class OR_132_23
         ' Location of file 
         Dim myFile As String = g_strDatabasePath & g_strMyCompanyID & "-FreeForm.pdf"
 
-        Dim newFile As String = myFile & ".txt"
+        Dim newFile As String = myFile
 
         '--------- global parameters to print a new report form-----------
         Dim X As Integer = 0
