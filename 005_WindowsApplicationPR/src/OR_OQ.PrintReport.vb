@@ -253,6 +253,10 @@ Partial Friend Class OR_OQ
             If File.Exists(strPrintFile) Then
                 My.Computer.FileSystem.DeleteFile(strPrintFile)
             End If
+            sf.Dispose()
+            fntText.Dispose()
+            fntTitle.Dispose()
+            Logo.Dispose()
         End Try
 
     End Sub
