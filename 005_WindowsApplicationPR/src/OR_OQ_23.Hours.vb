@@ -48,7 +48,8 @@ Partial Friend Class OR_OQ_23
             h = m
             Return h
         Catch ex As Exception
-            ' Any failure reports zero hours, the same result as an empty quarter.
+            ' A failure is shown, so the zero hours that follow are not taken for an empty quarter.
+            MsgBox("Error : " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
             Return (0)
         End Try
     End Function
