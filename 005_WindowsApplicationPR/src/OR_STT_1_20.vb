@@ -275,6 +275,8 @@ Partial Class OR_STT_1_20
             End If
 
             C1PdfDocument1.Clear()
+            font_Ju.Dispose()
+            If image IsNot Nothing Then image.Dispose()
         End Try
     End Sub
 
