@@ -246,6 +246,8 @@ Friend Class OR_STT_A_19
             End If
 
             C1PdfDocument1.Clear()
+            font.Dispose()
+            If img IsNot Nothing Then img.Dispose()
 
         End Try
 
