@@ -1,7 +1,7 @@
 Partial Class PR_1096_20
     ''' <summary>
     ''' Totals are cleared first, so a failed query leaves the three total boxes empty rather than
-    ''' showing the previous values, because every exception is swallowed below.
+    ''' showing the previous values, when an exception is caught and shown below.
     ''' </summary>
     Const m_dblLimit As Double = 600
     Private Sub RetrieveInfomation()
@@ -37,7 +37,7 @@ Partial Class PR_1096_20
 
             Me.TextBox7.Text = Math.Round(dblTotalAmount, 2).ToString("#,##0.00")
         Catch ex As Exception
-
+            MsgBox("Error ! " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActCancel.Click
@@ -208,6 +208,8 @@ Partial Class PR_1096_20
             If IO.File.Exists(strSampleOutput) Then
                 My.Computer.FileSystem.DeleteFile(strSampleOutput)
             End If
+            sf.Dispose()
+            sfont.Dispose()
 
         End Try
 
@@ -327,6 +329,10 @@ Partial Class PR_1096_20
             If IO.File.Exists(strSampleOutput) Then
                 My.Computer.FileSystem.DeleteFile(strSampleOutput)
             End If
+            sf.Dispose()
+            font14.Dispose()
+            sfont.Dispose()
+            If bmp IsNot Nothing Then bmp.Dispose()
         End Try
 
     End Sub
