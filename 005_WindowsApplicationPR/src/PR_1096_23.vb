@@ -58,6 +58,7 @@ Friend Class PR_1096_23
             TextBox6.Text = Decimal.Round(TotalFederalAmount, 2).ToString("#,#")
             TextBox7.Text = Decimal.Round(TotalAmount, 2).ToString("#,#")
         Catch ex As Exception
+            MsgBox("There is an error while retrieving the 1099 totals." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -355,6 +356,9 @@ Friend Class PR_1096_23
                 My.Computer.FileSystem.DeleteFile(strStatementFileName)
             End If
             C1PdfDocument1.Clear()
+            aFontBold.Dispose()
+            aFont.Dispose()
+            If imgFirstPage IsNot Nothing Then imgFirstPage.Dispose()
         End Try
     End Sub
 
