@@ -52,6 +52,7 @@ Friend Class PR_1096_26
             TextBox6.Text = Decimal.Round(TotalFederalAmount, 2).ToString("#,##0.00")
             TextBox7.Text = Decimal.Round(TotalAmount, 2).ToString("#,##0.00")
         Catch ex As Exception
+            MsgBox("Unable to retrieve the 1099 totals : " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
