@@ -47,10 +47,10 @@ Module Module_PayrollRegister
     If lngEmployeeID = 0 Then
       ' Dates are written into the SQL as yyyy-MM-dd, so the literal does not follow the current
       ' culture's short date format.
-      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
+      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross, PRCHECKREGISTER.CurrentRegular, PRCHECKREGISTER.CurrentOTPay, PRCHECKREGISTER.CurrentSickPay, PRCHECKREGISTER.CurrentHoursGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "'"
     Else
       ' Only the single-employee query is ordered. The order does not affect the running sum.
-      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " ORDER BY PRCHECKREGISTER.IdEmployee ASC, PRCHECKREGISTER.IdPayType ASC"
+      strSQL = "SELECT PRCHECKREGISTER.IdEmployee, PRCHECKREGISTER.IdPayType, PR_PayType.Value, FGross, PRCHECKREGISTER.CurrentRegular, PRCHECKREGISTER.CurrentOTPay, PRCHECKREGISTER.CurrentSickPay, PRCHECKREGISTER.CurrentHoursGross FROM PRCHECKREGISTER LEFT JOIN PR_PayType ON PRCHECKREGISTER.IdPayType = PR_PayType.Id WHERE PRCHECKREGISTER.IdPayType IS NOT NULL AND FDate >= '" & datFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FDate <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PRCHECKREGISTER.IdEmployee = " & lngEmployeeID & " ORDER BY PRCHECKREGISTER.IdEmployee ASC, PRCHECKREGISTER.IdPayType ASC"
     End If
 
     Using db_conn As New SqlCeConnection(Utility.g_strConnectionString)
@@ -108,9 +108,9 @@ Module Module_PayrollRegister
             Loop
           End Using
         Catch ex As Exception
-          ' The error is shown and swallowed, so the function still returns whatever had been
-          ' summed before the failing row.
+          ' The error is shown, and the function returns 0 rather than a partial sum.
           MsgBox(ex.Message)
+          WCAmount = 0
         Finally
           db_conn.Close()
         End Try
@@ -361,8 +361,8 @@ Module Module_PayrollRegister
     strSQL = "SELECT * FROM PR_PreTaxDeduction"
     dtPreTaxDeduction = Module_DataTable.QueryDatabaseForTable("PR_PreTaxDeduction", strSQL)
 
-    ' Periods are ordered newest first.
-    strSQL = "SELECT PR_Period.Id, PR_Period.DateBegin, PR_Period.DatePeriodEnd, PR_Period.FiscalPeriods, PR_Period_WA.QuarterCounted, PR_Period_WA.YearCounted FROM PR_Period LEFT JOIN PR_Period_WA ON PR_Period.Id = PR_Period_WA.IdPeriod WHERE PR_Period.DatePeriodEnd >= '" & dtFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PR_Period.DatePeriodEnd <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY DatePeriodEnd DESC"
+    ' Periods are ordered oldest first, so earlier periods fill the reserve before current ones.
+    strSQL = "SELECT PR_Period.Id, PR_Period.DateBegin, PR_Period.DatePeriodEnd, PR_Period.FiscalPeriods, PR_Period_WA.QuarterCounted, PR_Period_WA.YearCounted FROM PR_Period LEFT JOIN PR_Period_WA ON PR_Period.Id = PR_Period_WA.IdPeriod WHERE PR_Period.DatePeriodEnd >= '" & dtFirstDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' AND PR_Period.DatePeriodEnd <= '" & datLastDay.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "' ORDER BY DatePeriodEnd ASC"
     dtEmployeeWCReserve = Module_DataTable.QueryDatabaseForTable("PR_Period", strSQL)
 
     strSQL = "SELECT * FROM PR_WorkCodeRate_NV" & dtFirstDay.ToShortDateString & "" & datLastDay.ToShortDateString & ""
@@ -419,7 +419,7 @@ Module Module_PayrollRegister
                         If drQuery(0)(11) Then
                           ' Periods ending before datFirstDay count only toward the reserve.
                           ' Periods inside the range count as current wages.
-                          If CDate(drQuerySetup(intIndex)(3)) < CDate(datFirstDay.ToShortDateString) Then
+                          If CDate(drQuerySetup(intIndex)(2)) < CDate(datFirstDay.ToShortDateString) Then
                             dblWCReserve += drWorkCodeRate(intIndex2)(11)
                           Else
                             dblWC += drWorkCodeRate(intIndex2)(11)
@@ -433,7 +433,7 @@ Module Module_PayrollRegister
                         blnSalary = IIf(drQuery(0)(1) = 2, False, True)
 
                         If drQuery(0)(13) = blnSalary Then
-                          If CDate(drQuerySetup(intIndex)(3)) < CDate(datFirstDay.ToShortDateString) Then
+                          If CDate(drQuerySetup(intIndex)(2)) < CDate(datFirstDay.ToShortDateString) Then
                             dblWCReserve += drWorkCodeRate(intIndex2)(11)
                           Else
                             dblWC += drWorkCodeRate(intIndex2)(11)
@@ -917,10 +917,10 @@ Module Module_PayrollRegister
                     End If
                   Next
 
-                  ' With LiabilityCode true the rate is a percent; otherwise it is a plain
+                  ' With LiabilityCode true or null (as above) the rate is a percent; otherwise it is a plain
                   ' multiplier. Example: wages of 50000 at rate 0.6 give 300.00 as a percent and
                   ' 30000.00 as a multiplier.
-                  If db_reader("LiabilityCode") Then
+                  If IsDBNull(db_reader("LiabilityCode")) OrElse db_reader("LiabilityCode") Then
                     dblValue = FormatNumber(dblValue * db_reader("Rate") / 100, 2)
                   Else
                     dblValue = FormatNumber(dblValue * db_reader("Rate"), 2)
