@@ -284,7 +284,7 @@ Partial Module Module_Report
         Dim strPrepareInfoXMLPath As String = My.Application.Info.DirectoryPath & "\PREPARERINFO.XML"
         Try
             If System.IO.File.Exists(strPrepareInfoXMLPath) Then
-                Dim objReader = New XmlTextReader(strPrepareInfoXMLPath)
+                Using objReader As New XmlTextReader(strPrepareInfoXMLPath)
                 ' With no resolver, external entities and DTDs named in the file are not fetched.
                 objReader.XmlResolver = Nothing
 
@@ -306,6 +306,7 @@ Partial Module Module_Report
                             End If
                     End Select
                 Loop
+                End Using
             End If
 
             Return strPrepareInfo
