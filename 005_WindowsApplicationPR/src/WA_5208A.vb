@@ -146,9 +146,9 @@ Friend Class WA_5208A
         Dim strPrintFile As String
 
         strCompanyFolder = g_strDatabasePath & g_strMyCompanyID & "\"
-        ' The file is written under the current company's folder with a .txt name. The Finally
+        ' The file is written under the current company's folder with a .pdf name. The Finally
         ' block removes it whether or not saving succeeded.
-        strPrintFile = strCompanyFolder & "WA5208AReport.txt"
+        strPrintFile = strCompanyFolder & "WA5208AReport.pdf"
 
         'The default location of the upper-left corner of the paper
         Dim x As Integer = 0
