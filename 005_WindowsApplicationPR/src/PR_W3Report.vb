@@ -29,9 +29,9 @@ Public Class PR_W3Report
         Dim fmTitle As Font
         Dim fmSmallFont As Font
         Dim imgHeader As Image = Nothing
-        ' The PDF is written under the database path with the company ID and a .txt name, and
+        ' The PDF is written under the database path with the company ID and a .pdf name, and
         ' Finally deletes it again.
-        m_strCompanyInfo = g_strDatabasePath + g_strMyCompanyID + "_CompanyInfo.txt"
+        m_strCompanyInfo = g_strDatabasePath + g_strMyCompanyID + "_CompanyInfo.pdf"
 
 
         ' Years without a Case here, including 2026, leave imgHeader as Nothing.
@@ -284,7 +284,7 @@ Public Class PR_W3Report
         Dim sfX As StringFormat
 
         ' This is the same file name the blank form uses.
-        m_strCompanyInfo = g_strDatabasePath + g_strMyCompanyID + "_CompanyInfo.txt"
+        m_strCompanyInfo = g_strDatabasePath + g_strMyCompanyID + "_CompanyInfo.pdf"
         fmDefault = New Font("Arial", 11)
         fmSmallFont = New Font("Arial", 8)
         fmSmallFont8 = New Font("Arial", 8)
