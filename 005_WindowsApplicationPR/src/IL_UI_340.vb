@@ -246,7 +246,7 @@ Partial Class IL_UI_340
                         rect.X = intX + TextBox25.Location.X * sngRatioX
 
                         ' Commas are stripped so the value prints without separators.
-                        C1PdfDocument1.DrawString(Me.C1FlexGrid1.Item(i, 1).ToString.Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
+                        C1PdfDocument1.DrawString((Me.C1FlexGrid1.Item(i, 1) & "").Replace(",", ""), fntArial10B, Brushes.Black, rect, sf)
                         rect.X = intX + TextBox26.Location.X * sngRatioX
                         C1PdfDocument1.DrawString(Me.C1FlexGrid1.Item(i, 2).ToString, fntArial10B, Brushes.Black, rect, sf)
 
