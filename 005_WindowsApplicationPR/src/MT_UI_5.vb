@@ -325,7 +325,7 @@ Friend Class MT_UI_5
                     pdfRect.Y = locY + (TextBox43.Location.Y * locY_ratio) + (distance * k)
 
                     pdfRect.X = locX + (TextBox43.Location.X * locX_ratio)
-                    C1PdfDocument1.DrawString(C1FlexGrid1(I, 1).ToString(), f, Brushes.Black, pdfRect, sf)
+                    C1PdfDocument1.DrawString(C1FlexGrid1(I, 1) & "", f, Brushes.Black, pdfRect, sf)
 
                     pdfRect.X = locX + (TextBox42.Location.X * locX_ratio)
                     C1PdfDocument1.DrawString(C1FlexGrid1(I, 2).ToString().ToUpper(), f, Brushes.Black, pdfRect, sf)
@@ -491,7 +491,7 @@ Friend Class MT_UI_5
                     sf.Alignment = StringAlignment.Near
                     pdfRect.Y = locY + (TextBox32.Location.Y * locY_ratio) + (distance * k)
                     pdfRect.X = locX + (TextBox32.Location.X * locX_ratio)
-                    C1PdfDocument1.DrawString(C1FlexGrid2(I, 1).ToString(), f, Brushes.Black, pdfRect, sf)
+                    C1PdfDocument1.DrawString(C1FlexGrid2(I, 1) & "", f, Brushes.Black, pdfRect, sf)
                     pdfRect.X = locX + (TextBox33.Location.X * locX_ratio)
                     C1PdfDocument1.DrawString(C1FlexGrid2(I, 2).ToString().ToUpper(), f, Brushes.Black, pdfRect, sf)
                     '4. Second Column
