@@ -343,9 +343,8 @@ Partial Friend Class RI_TX17_24
                 ' prints at 487.2 + 46 = 533.2.
                 printRect.Y = yPosFirstLine + Me.TextBox22.Location.Y * yMultiplyValue + (heightRow * numOfRows)
                 printRect.X = xPosFirstColumn + Me.TextBox22.Location.X * xMultiplyValue
-                ' A grid cell holding Nothing throws on ToString, which ends the print through the
-                ' Catch below.
-                Me.C1PdfDocument1.DrawString(Me.C1FlexGrid1.Item(i, 1).ToString, fontCompanyData, Brushes.Black, printRect, printFormat)
+                ' An empty SSN leaves the cell Nothing, which prints as empty text.
+                Me.C1PdfDocument1.DrawString(Me.C1FlexGrid1.Item(i, 1) & "", fontCompanyData, Brushes.Black, printRect, printFormat)
 
                 printRect.X = xPosFirstColumn + Me.TextBox26.Location.X * xMultiplyValue
                 Me.C1PdfDocument1.DrawString(Me.C1FlexGrid1.Item(i, 2).ToString.ToUpper, fontCompanyData, Brushes.Black, printRect, printFormat)
