@@ -368,7 +368,7 @@ Class SD_21
                 ' placed at 493 × 0.715 + 32 × i, so row 0 lands at 352.495 and row 3 at 448.495.
                 r.Y = LocationY + TextBox27.Location.Y * RatioY + arg_top_Value * i
                 r.X = LocationX + TextBox27.Location.X * RatioX
-                C1PdfDocument1.DrawString(C1FlexGrid1(numRows, 1).ToString,
+                C1PdfDocument1.DrawString(C1FlexGrid1(numRows, 1) & "",
                                             Font_Body,
                                             Brushes.Black,
                                             r, sf)
@@ -588,7 +588,7 @@ Class SD_21
                     sf.Alignment = StringAlignment.Near
                     r.Y = LocationY + TextBox33.Location.Y * RatioY + arg_top_Value_2 * i
                     r.X = LocationX + TextBox33.Location.X * RatioX
-                    C1PdfDocument1.DrawString(C1FlexGrid2(numRows, 1).ToString,
+                    C1PdfDocument1.DrawString(C1FlexGrid2(numRows, 1) & "",
                                         Font_Body,
                                         Brushes.Black,
                                         r, sf)
