@@ -134,7 +134,7 @@ Partial Friend Class WA_5208B
                 _Rec.X = X + 40
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 2).ToString, _Font, Brushes.Black, _Rec, stringFormat)
                 _Rec.X = X + 435
-                C1PdfDocument1.DrawString(C1FlexGrid1.Item(i, 1).ToString.Replace("-", ""), _Font, Brushes.Black, _Rec, stringFormat)
+                C1PdfDocument1.DrawString((C1FlexGrid1.Item(i, 1) & "").Replace("-", ""), _Font, Brushes.Black, _Rec, stringFormat)
 
                 _Rec.Y = Y + _Count * 80 + 255
                 _Rec.X = X + 40
