@@ -371,7 +371,7 @@ Friend Class WI_UC101
                     _rect.Y = _intTop + Me.TextBox33.Location.Y * _fltRatio_y + _intHeight * lngLine
                     _rect.X = _intLeft + Me.TextBox33.Location.X * _fltRatio_x
                     ' Grid columns 1 to 4 are printed, and column 0 is not.
-                    C1PdfDocument1.DrawString(Me.C1FlexGrid1(i, 1).ToString, _font, Brushes.Black, _rect, _fmt)
+                    C1PdfDocument1.DrawString(Me.C1FlexGrid1(i, 1) & "", _font, Brushes.Black, _rect, _fmt)
 
                     _rect.X = _intLeft + Me.TextBox34.Location.X * _fltRatio_x
                     C1PdfDocument1.DrawString(Me.C1FlexGrid1(i, 2).ToString.ToUpper, _font, Brushes.Black, _rect, _fmt)
