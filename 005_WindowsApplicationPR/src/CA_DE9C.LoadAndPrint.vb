@@ -331,7 +331,7 @@ Partial Class CA_DE9C
                 rectf.Y = dblCellStartY + 283 + (48 * dt)
 
                 rectf.X = dblCellStartX + 85
-                C1PdfDocument1.DrawString(C1FlexGrid1.Item(Grd, 1).ToString, font, Brushes.Black, rectf, sf)
+                C1PdfDocument1.DrawString(C1FlexGrid1.Item(Grd, 1) & "", font, Brushes.Black, rectf, sf)
 
                 rectf.X = dblCellStartX + 195
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(Grd, 2).ToString, font, Brushes.Black, rectf, sf)
