@@ -155,10 +155,10 @@ Partial Friend Class CA_DE9C
                     If p_PreTAX.Count = 0 Then
                         p_Tax = p_PayInfo.Where(Function(s) s.empID = l_lngEmployeeID).ToList()
                     Else
-                        ' Both queries project the same field names and types, so Union can
+                        ' Both queries project the same field names and types, so Concat can
                         ' combine them. The second Where is needed because p_PreTAX holds every
                         ' employee's rows.
-                        p_Tax = p_PayInfo.Where(Function(s) s.empID = l_lngEmployeeID).Union(p_PreTAX).OrderBy(Function(s) s.CheckDate).Where(Function(s) s.empID = l_lngEmployeeID).ToList()
+                        p_Tax = p_PayInfo.Where(Function(s) s.empID = l_lngEmployeeID).Concat(p_PreTAX).OrderBy(Function(s) s.CheckDate).Where(Function(s) s.empID = l_lngEmployeeID).ToList()
                     End If
 
                     For td = 0 To p_Tax.Count - 1
