@@ -133,7 +133,7 @@ Friend Class PR_EmployerAnnualSUIReport
                         Else
                             ' The pre-tax list covers all employees, so it is filtered to intEmpID
                             ' again after the union. The combined lines are ordered by check date.
-                            objTotalWagesList = PR_PaycheckDetail.Where(Function(x) x.empID.Equals(intEmpID)).Union(PR_PaycheckDetailPreTax).OrderBy(Function(x) x.CheckDate).Where(Function(x) x.empID.Equals(intEmpID)).ToList
+                            objTotalWagesList = PR_PaycheckDetail.Where(Function(x) x.empID.Equals(intEmpID)).Concat(PR_PaycheckDetailPreTax).OrderBy(Function(x) x.CheckDate).Where(Function(x) x.empID.Equals(intEmpID)).ToList
                         End If
 
                         For subIndex = 0 To objTotalWagesList.Count - 1
