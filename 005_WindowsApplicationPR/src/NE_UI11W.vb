@@ -222,7 +222,7 @@ Class NE_UI11W
 
                     rFrame.Y = PY + TextBox7.Location.Y * zY + y_Step * index
                     rFrame.X = PX + TextBox7.Location.X * zX
-                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(nRows, 1).ToString.Replace(vbLf, vbCr), myFont12, System.Drawing.Brushes.Black, rFrame, fmt)
+                    C1PdfDocument1.DrawString((C1FlexGrid1.Item(nRows, 1) & "").Replace(vbLf, vbCr), myFont12, System.Drawing.Brushes.Black, rFrame, fmt)
                     rFrame.X = PX + TextBox8.Location.X * zX
 
                     C1PdfDocument1.DrawString(C1FlexGrid1.Item(nRows, 2).ToString.ToUpper, myFont12, System.Drawing.Brushes.Black, rFrame, fmt)
