@@ -382,9 +382,10 @@ Partial Class NH_NHES
                     ' row 18 sits at 312 * 0.715 + 26 * 18 = 691.08.
                     rect.Y = intY + (TextBox33.Location.Y * dectoY) + (intIncrement * intRow)
                     rect.X = intX + (TextBox33.Location.X * decFrmX)
-                    ' Columns 1 to 4 must hold a value in every row. A Nothing cell makes ToString
-                    ' throw, which ends printing in the Catch below.
-                    C1PdfDocument1.DrawString(C1FlexGrid1(iRow, 1).ToString, fntTitle, Brushes.Black, rect, sf)
+                    ' Columns 2 to 4 must hold a value in every row. A Nothing cell makes ToString
+                    ' throw, which ends printing in the Catch below. Column 1 is empty for an
+                    ' employee with no SSN.
+                    C1PdfDocument1.DrawString(C1FlexGrid1(iRow, 1) & "", fntTitle, Brushes.Black, rect, sf)
 
                     rect.X = intX + (TextBox34.Location.X * decFrmX)
                     C1PdfDocument1.DrawString(C1FlexGrid1(iRow, 2).ToString.ToUpper, fntTitle, Brushes.Black, rect, sf)
