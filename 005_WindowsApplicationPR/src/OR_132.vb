@@ -200,9 +200,10 @@ Partial Friend Class OR_132
                     ' sits at 122.5 + 456 = 578.5.
                     l_rtRect.Y = l_intCurrentLocationY + (TextBox7.Location.Y * l_sngAdjustY) + l_intRowGap * l_intDisplayIndex
                     l_rtRect.X = l_intCurrentLocationX + (TextBox7.Location.X * l_sngAdjustX)
-                    ' Columns 1 to 4 are drawn as text. An empty cell makes ToString throw, which
-                    ' lands in the Catch, and no PDF is opened.
-                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(l_icouner, 1).ToString, PRTitle_Font, Brushes.Black, l_rtRect, l_rightSF)
+                    ' Columns 2 to 4 are drawn as text. An empty cell makes ToString throw, which
+                    ' lands in the Catch, and no PDF is opened. Column 1 is empty for an employee
+                    ' with no SSN.
+                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(l_icouner, 1) & "", PRTitle_Font, Brushes.Black, l_rtRect, l_rightSF)
 
                     l_rtRect.X = l_intCurrentLocationX + (TextBox8.Location.X * l_sngAdjustX)
                     C1PdfDocument1.DrawString(C1FlexGrid1.Item(l_icouner, 2).ToString, PRTitle_Font, Brushes.Black, l_rtRect, l_rightSF)
