@@ -195,7 +195,7 @@ Partial Friend Class OR_132_23
 
                         PageRange.Y = Y + TextBox32.Location.Y * fragment_y + row_increment * pageLimit
                         PageRange.X = X + TextBox32.Location.X * fragment_x
-                        C1PdfDocument1.DrawString(C1FlexGrid1(row, 1).ToString, myFont, Brushes.Black, PageRange, myFormat)
+                        C1PdfDocument1.DrawString(C1FlexGrid1(row, 1) & "", myFont, Brushes.Black, PageRange, myFormat)
 
                         PageRange.X = X + TextBox31.Location.X * fragment_x + 2
                         C1PdfDocument1.DrawString(C1FlexGrid1(row, 2).ToString, myFont, Brushes.Black, PageRange, myFormat)
@@ -239,7 +239,7 @@ Partial Friend Class OR_132_23
                     Else
                         PageRange.Y = Y + TextBox7.Location.Y * fragment_y + row_increment * pageLimit
                         PageRange.X = X + TextBox7.Location.X * fragment_x
-                        C1PdfDocument1.DrawString(C1FlexGrid1(row, 1).ToString, myFont, Brushes.Black, PageRange, myFormat)
+                        C1PdfDocument1.DrawString(C1FlexGrid1(row, 1) & "", myFont, Brushes.Black, PageRange, myFormat)
 
                         PageRange.X = X + TextBox8.Location.X * fragment_x + 2
                         C1PdfDocument1.DrawString(C1FlexGrid1(row, 2).ToString, myFont, Brushes.Black, PageRange, myFormat)
