@@ -82,9 +82,9 @@ Class NV_NUCS_4073
                         _SUIEmpItems = _SUIItems.Where(Function(se) se.empID.Equals(_lngEmployeeID)).ToList
                     Else
                         ' Both queries select the same fields in the same order, so their rows
-                        ' share one anonymous type, which Union needs. The pre-tax list holds
+                        ' share one anonymous type, which Concat needs. The pre-tax list holds
                         ' every employee, hence the second filter on the current ID.
-                        _SUIEmpItems = _SUIItems.Where(Function(se) se.empID.Equals(_lngEmployeeID)).Union(_SUIPreTaxItems).OrderBy(Function(se) se.CheckDate).Where(Function(se) se.empID.Equals(_lngCurrentID)).ToList
+                        _SUIEmpItems = _SUIItems.Where(Function(se) se.empID.Equals(_lngEmployeeID)).Concat(_SUIPreTaxItems).OrderBy(Function(se) se.CheckDate).Where(Function(se) se.empID.Equals(_lngCurrentID)).ToList
                     End If
                     For _objK As Object = 0 To _SUIEmpItems.Count - 1
                         ' Pre-tax lines picked up only through StateOtherCode fail this test and
