@@ -99,6 +99,7 @@ Module Module_RI
                         strName = IIf(Not IsDBNull(dr3(0).Item(2)), dr3(0).Item(2), "") 'Name
                         strABC = "IdEmployee = " + employeeInfoReader("EMPNO").ToString
                         dr4 = dtEmployeeInfoTable.Select(strABC, "PayDate Desc")
+                        bClaimWarranty = False
                         If Not IsDBNull(dr3(0).Item(62)) Then
                            bClaimWarranty = dr3(0).Item(62)
                         End If
@@ -161,9 +162,10 @@ Module Module_RI
                      If employeeInfoReader IsNot Nothing Then employeeInfoReader.Dispose()
                   End Try
                Catch excep As Exception
+                  AMEMessageBoxShow(0, excep.Message)
                Finally
-                  ' This runs both on success and after an exception, which the empty Catch
-                  ' discards. Rows already added stay in the grid.
+                  ' This runs both on success and after an exception, which the Catch
+                  ' shows to the user. Rows already added stay in the grid.
                   employeeInfoConnection.Close()
                End Try
             Finally

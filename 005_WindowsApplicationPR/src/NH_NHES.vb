@@ -148,9 +148,8 @@ Partial Class NH_NHES
         Dim decTOTAL As Decimal = 0
 
         Dim intCurrentPage As Integer = 1
+        Dim image1 As Image = Nothing, image2 As Image = Nothing
         Try
-
-            Dim image1 As Image
 
             ' A negative Y means the picture has scrolled up. The text positions below come from
             ' control Locations, which move when the panel scrolls.
@@ -274,7 +273,6 @@ Partial Class NH_NHES
 
                 C1PdfDocument1.NewPage()
 
-                Dim image2 As Image
                 ' This image is reused for every continuation page.
                 image2 = My.Resources.NH_NHES_p2
                 C1PdfDocument1.DrawImage(image2, C1PdfDocument1.PageRectangle)
@@ -384,9 +382,10 @@ Partial Class NH_NHES
                     ' row 18 sits at 312 * 0.715 + 26 * 18 = 691.08.
                     rect.Y = intY + (TextBox33.Location.Y * dectoY) + (intIncrement * intRow)
                     rect.X = intX + (TextBox33.Location.X * decFrmX)
-                    ' Columns 1 to 4 must hold a value in every row. A Nothing cell makes ToString
-                    ' throw, which ends printing in the Catch below.
-                    C1PdfDocument1.DrawString(C1FlexGrid1(iRow, 1).ToString, fntTitle, Brushes.Black, rect, sf)
+                    ' Columns 2 to 4 must hold a value in every row. A Nothing cell makes ToString
+                    ' throw, which ends printing in the Catch below. Column 1 is empty for an
+                    ' employee with no SSN.
+                    C1PdfDocument1.DrawString(C1FlexGrid1(iRow, 1) & "", fntTitle, Brushes.Black, rect, sf)
 
                     rect.X = intX + (TextBox34.Location.X * decFrmX)
                     C1PdfDocument1.DrawString(C1FlexGrid1(iRow, 2).ToString.ToUpper, fntTitle, Brushes.Black, rect, sf)
@@ -432,6 +431,8 @@ Partial Class NH_NHES
             If IO.File.Exists(strFile) Then
                 My.Computer.FileSystem.DeleteFile(strFile)
             End If
+            If image1 IsNot Nothing Then image1.Dispose()
+            If image2 IsNot Nothing Then image2.Dispose()
         End Try
 
     End Sub

@@ -60,8 +60,8 @@ Partial Friend Class OR_132
         ''Col. up right
         TextBox5.Text = "1"
         ' The page count is the row count divided by 20, rounded up. 45 rows give 3, 40 give 2,
-        ' and no rows give 0.
-        TextBox6.Text = CStr(IIf(l_intCount Mod 20 = 0, l_intCount / 20, Int(l_intCount / 20) + 1))
+        ' and no rows give 1, the one page that is still printed.
+        TextBox6.Text = CStr(IIf(l_intCount Mod 20 = 0 AndAlso l_intCount > 0, l_intCount / 20, Int(l_intCount / 20) + 1))
 
         ''Col 7 + Col. 8
         TextBox12.Text = FormatNumber(l_smlTotalAmount, 2)
@@ -200,9 +200,10 @@ Partial Friend Class OR_132
                     ' sits at 122.5 + 456 = 578.5.
                     l_rtRect.Y = l_intCurrentLocationY + (TextBox7.Location.Y * l_sngAdjustY) + l_intRowGap * l_intDisplayIndex
                     l_rtRect.X = l_intCurrentLocationX + (TextBox7.Location.X * l_sngAdjustX)
-                    ' Columns 1 to 4 are drawn as text. An empty cell makes ToString throw, which
-                    ' lands in the Catch, and no PDF is opened.
-                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(l_icouner, 1).ToString, PRTitle_Font, Brushes.Black, l_rtRect, l_rightSF)
+                    ' Columns 2 to 4 are drawn as text. An empty cell makes ToString throw, which
+                    ' lands in the Catch, and no PDF is opened. Column 1 is empty for an employee
+                    ' with no SSN.
+                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(l_icouner, 1) & "", PRTitle_Font, Brushes.Black, l_rtRect, l_rightSF)
 
                     l_rtRect.X = l_intCurrentLocationX + (TextBox8.Location.X * l_sngAdjustX)
                     C1PdfDocument1.DrawString(C1FlexGrid1.Item(l_icouner, 2).ToString, PRTitle_Font, Brushes.Black, l_rtRect, l_rightSF)
