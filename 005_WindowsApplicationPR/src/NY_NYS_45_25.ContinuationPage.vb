@@ -191,6 +191,28 @@ Partial Class NY_NYS_45_25
             Dim _FIT_SUM As Decimal = 0
             Dim _ASIST_SUM As Decimal = 0
             Dim _TRAVEL_SUM As Decimal = 0
+            ' The page's subtotals are written into the same boxes as the screen totals on page one:
+            ' at each page break and on the last continuation page.
+            Dim drawSubtotals As Action = Sub()
+                MyRect = New RectangleF(_Fr_PAge, _To_PAge, 70, _PageHeight)
+                sFormat.Alignment = StringAlignment.Far
+
+                MyRect.Y = _To_PAge + (TextBox34.Location.Y * v_Factor)
+                MyRect.X = _Fr_PAge + (TextBox34.Location.X * h_Factor)
+                C1PdfDocument1.DrawString(FormatNumber(_HT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                MyRect.X = _Fr_PAge + (TextBox61.Location.X * h_Factor)
+                C1PdfDocument1.DrawString(FormatNumber(_RX_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                MyRect.X = _Fr_PAge + (TextBox62.Location.X * h_Factor)
+                C1PdfDocument1.DrawString(FormatNumber(_FIT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                MyRect.X = _Fr_PAge + (TextBox75.Location.X * h_Factor)
+                C1PdfDocument1.DrawString(FormatNumber(_ASIST_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+
+                MyRect.X = _Fr_PAge + (TextBox76.Location.X * h_Factor)
+                C1PdfDocument1.DrawString(FormatNumber(_TRAVEL_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+            End Sub
             'Grid
 
             If C1FlexGrid.Rows.Count > 1 Then
@@ -239,28 +261,8 @@ Partial Class NY_NYS_45_25
 
                         Else
 
-                            ' The page's subtotals are written into the same boxes as the screen
-                            ' totals on page one. They must be drawn before NewPage, or they would
-                            ' land on the next page.
-                            MyRect = New RectangleF(_Fr_PAge, _To_PAge, 70, _PageHeight)
-                            sFormat.Alignment = StringAlignment.Far
-
-
-                            MyRect.Y = _To_PAge + (TextBox34.Location.Y * v_Factor)
-                            MyRect.X = _Fr_PAge + (TextBox34.Location.X * h_Factor)
-                            C1PdfDocument1.DrawString(FormatNumber(_HT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                            MyRect.X = _Fr_PAge + (TextBox61.Location.X * h_Factor)
-                            C1PdfDocument1.DrawString(FormatNumber(_RX_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                            MyRect.X = _Fr_PAge + (TextBox62.Location.X * h_Factor)
-                            C1PdfDocument1.DrawString(FormatNumber(_FIT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                            MyRect.X = _Fr_PAge + (TextBox75.Location.X * h_Factor)
-                            C1PdfDocument1.DrawString(FormatNumber(_ASIST_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                            MyRect.X = _Fr_PAge + (TextBox76.Location.X * h_Factor)
-                            C1PdfDocument1.DrawString(FormatNumber(_TRAVEL_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+                            ' Drawn before NewPage, or they would land on the next page.
+                            drawSubtotals()
 
                             C1PdfDocument1.NewPage()
                             PageCount = PageCount + 1
@@ -351,24 +353,7 @@ Partial Class NY_NYS_45_25
                 Next
                 ' The last continuation page gets the subtotals of its own rows too.
                 If PageCount > 1 Then
-                    MyRect = New RectangleF(_Fr_PAge, _To_PAge, 70, _PageHeight)
-                    sFormat.Alignment = StringAlignment.Far
-
-                    MyRect.Y = _To_PAge + (TextBox34.Location.Y * v_Factor)
-                    MyRect.X = _Fr_PAge + (TextBox34.Location.X * h_Factor)
-                    C1PdfDocument1.DrawString(FormatNumber(_HT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                    MyRect.X = _Fr_PAge + (TextBox61.Location.X * h_Factor)
-                    C1PdfDocument1.DrawString(FormatNumber(_RX_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                    MyRect.X = _Fr_PAge + (TextBox62.Location.X * h_Factor)
-                    C1PdfDocument1.DrawString(FormatNumber(_FIT_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                    MyRect.X = _Fr_PAge + (TextBox75.Location.X * h_Factor)
-                    C1PdfDocument1.DrawString(FormatNumber(_ASIST_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
-
-                    MyRect.X = _Fr_PAge + (TextBox76.Location.X * h_Factor)
-                    C1PdfDocument1.DrawString(FormatNumber(_TRAVEL_SUM, 2), MyFont, Brushes.Black, MyRect, sFormat)
+                    drawSubtotals()
                 End If
             End If
         Finally
