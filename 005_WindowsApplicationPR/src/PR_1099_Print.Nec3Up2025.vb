@@ -29,6 +29,7 @@ Partial Class PR_1099_Print
 
         If Utility.g_Year = 2025 Then
             imageBack = Image.FromFile(g_strPayrollImagePath + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(410962))
+            m_PrintResources.Add(imageBack)
         End If
 
         C1PdfDocument1.DrawImage(imageBack, C1PdfDocument1.PageRectangle)
@@ -125,7 +126,7 @@ Partial Class PR_1099_Print
                         'row2
                         rect.X = x + 488
                         rect.Y = y + 130 + (ldc_block * n)
-                        ls_name = IIf(q.CHK = "False", q.CHK, "")
+                        ls_name = IIf(q.CHK = "True", "X", "")
                         C1PdfDocument1.DrawString(ls_name, lf_font, System.Drawing.Brushes.Black, rect, sf)
 
                         'row3
@@ -253,7 +254,7 @@ Partial Class PR_1099_Print
                         'row2
                         rect.X = x + 488
                         rect.Y = y + 130 + (ldc_block * 1)
-                        ls_name = IIf(q.CHK = "False", q.CHK, "")
+                        ls_name = IIf(q.CHK = "True", "X", "")
                         C1PdfDocument1.DrawString(ls_name, lf_font, System.Drawing.Brushes.Black, rect, sf)
 
                         'row3

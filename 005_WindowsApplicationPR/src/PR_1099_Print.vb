@@ -12,6 +12,10 @@ Partial Friend Class PR_1099_Print
     Dim x As Integer = 0
     Dim y As Integer = 0
 
+    ' The fonts, formats and form images the print routines draw with. The document reads them
+    ' until it is saved, so Print_1099_Nec disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
+
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -234,6 +238,10 @@ Partial Friend Class PR_1099_Print
             If System.IO.File.Exists(strPdfName) Then
                 My.Computer.FileSystem.DeleteFile(strPdfName)
             End If
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
 
     End Sub
