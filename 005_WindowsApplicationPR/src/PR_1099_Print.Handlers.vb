@@ -55,7 +55,7 @@ Partial Friend Class PR_1099_Print
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
