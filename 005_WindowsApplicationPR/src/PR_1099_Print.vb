@@ -195,9 +195,7 @@ Partial Friend Class PR_1099_Print
             End If
             x = 0
             y = 0
-            If i = 0 Then
-                Call CheckAdjustSettings()
-            End If
+            Call CheckAdjustSettings()
 
             ' Characters 6 and 7 of the checked item's text pick the layout. "NE" selects the 3-up
             ' layout and any other code falls to the 2021 layout.
