@@ -58,7 +58,7 @@ Partial Class PR_940_20
 
                 Dim list3 As Object
                 If list2.Count = 0 Then
-                    list3 = list.GroupBy(Function(p) p.empID)
+                    list3 = list.OrderBy(Function(y) y.CheckDate).GroupBy(Function(p) p.empID)
                 Else
                     ' Lines are ordered by check date before grouping because the running cap in
                     ' decTotal assumes each employee's lines come in date order. The check that
@@ -215,7 +215,7 @@ Partial Class PR_940_20
                                     End Select
                                     If x.EmployeeSUI Then
                                         If decTotal < decAmount940limit Then
-                                            intIndex = listState.IndexOf(x.SUICode.ToString)
+                                            intIndex = listState.IndexOf(x.SUICode.ToString.ToUpper)
                                             myTextBoxArray6(intIndex).Text = "X"
 
                                             If myTextBoxArray3(intIndex).Text.Length = 0 Then
