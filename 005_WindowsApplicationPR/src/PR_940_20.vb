@@ -222,7 +222,7 @@ Partial Friend Class PR_940_20
             dteStart = New Date(g_Year, 1, 1)
             dteEnd = New Date(g_Year, 12, 31)
             ' The lines that follow parse TextBox57, TextBox58 and TextBox28, so these must hold
-            ' numbers. Any exception ends the method without a message, leaving later boxes as
+            ' numbers. Any exception ends the method with a message, leaving later boxes as
             ' they were.
             Get940SubjestWagesInformation(dteStart, dteEnd)
             'net taxable payroll
@@ -261,9 +261,9 @@ Partial Friend Class PR_940_20
                         strState = listState(j)
 
                         For i = 0 To strState.Length - 1
-                            ' Each matching row overwrites the two state-code boxes, so the code
-                            ' of the last matching row is what remains. A code longer than two
-                            ' characters throws.
+                            ' The first matching row fills the two state-code boxes; a later
+                            ' matching row clears them and ticks the multi-state box. A code
+                            ' longer than two characters throws.
                             myTextBoxArray0(i).Text = strState(i).ToString
                         Next
                     Else
@@ -271,6 +271,7 @@ Partial Friend Class PR_940_20
                         myTextBoxArray0(1).Text = ""
                         CheckBox1.Checked = True
                     End If
+                    blnDepartmentAlreadyCharged = True
                     ' Wages are rounded to cents before the rate is applied; empty or non-numeric
                     ' text throws.
                     dblTotal = CDec(FormatNumber(Me.myTextBoxArray3(j).Text, 2))
@@ -377,6 +378,7 @@ Partial Friend Class PR_940_20
             End If
 
         Catch ex As Exception
+            MsgBox(gstr_MSG_Abnormal_Ending & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
