@@ -258,6 +258,12 @@ Partial Class PR_940_23
                                 End Select
                             End If
                             If p.EmployeeFUTA AndAlso Not p.FUTA Then
+                                intStateIndex = listState.IndexOf(p.SUICode.ToString().ToUpper())
+                                If myTextBoxArray3(intStateIndex).Text.Length = 0 Then
+                                    dec_state_wages = 0
+                                Else
+                                    dec_state_wages = Decimal.Parse(myTextBoxArray3(intStateIndex).Text)
+                                End If
                                 dec_state_wages = dec_state_wages + p.TotalAmount
                                 myTextBoxArray3(intStateIndex).Text = FormatNumber(dec_state_wages, 2)
                             End If
@@ -312,15 +318,9 @@ Partial Class PR_940_23
                                         End If
                                 End Select
 
-                                If dec_wages_per_employee + p.TotalAmount > dec_maxwage Then
-                                    dec_wages_per_employee = dec_maxwage
-                                Else
-                                    dec_wages_per_employee = dec_wages_per_employee + p.TotalAmount
-                                End If
-
                                 If p.EmployeeFUTA Then
                                     If dec_wages_per_employee < dec_maxwage Then
-                                        intStateIndex = listState.IndexOf(p.SUICode.ToString())
+                                        intStateIndex = listState.IndexOf(p.SUICode.ToString().ToUpper())
                                         myTextBoxArray6(intStateIndex).Text = "X"
                                         If myTextBoxArray3(intStateIndex).Text.Length = 0 Then
                                             dec_state_wages = 0
@@ -335,6 +335,12 @@ Partial Class PR_940_23
                                             myTextBoxArray3(intStateIndex).Text = FormatNumber(dec_state_wages, 2)
                                         End If
                                     End If
+                                End If
+
+                                If dec_wages_per_employee + p.TotalAmount > dec_maxwage Then
+                                    dec_wages_per_employee = dec_maxwage
+                                Else
+                                    dec_wages_per_employee = dec_wages_per_employee + p.TotalAmount
                                 End If
                             Else
                                 dec_total_940_wages_cor = dec_total_940_wages_cor + p.TotalAmount
