@@ -7,6 +7,9 @@ Partial Friend Class PR_940_23
 
     Private myTextBoxArray2() As System.Windows.Forms.TextBox
     Private myTextBoxArray4() As System.Windows.Forms.TextBox
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     Friend WithEvents TextBox52 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox51 As System.Windows.Forms.TextBox
@@ -62,14 +65,14 @@ Partial Friend Class PR_940_23
         oRect = C1PdfDocument1.PageRectangle
         oSF = New StringFormat()
 
+        Dim img As Image = Nothing
         Try
 
-            Dim img As Image = Nothing
             C1PdfDocument1.NewPage()
 
             ' Val gives 0 for text that is not a number, so any year other than 2024 or 2023
-            ' leaves img as Nothing. The empty Catch then swallows any failure, and the page
-            ' already added by NewPage stays in the PDF with whatever was drawn before it.
+            ' leaves img as Nothing. Any failure is passed on to ActPrint_Click, which reports it
+            ' and saves no partly drawn form.
             Select Case Val(g_Year)
                 Case 2024
                     img = Image.FromFile(g_strPayrollImagePath & "CA_940PR-1.jpg")
@@ -208,8 +211,8 @@ Partial Friend Class PR_940_23
             oRect.Y = ImageY + 215
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox35.Text, 2, False), Font, Brushes.Black, oRect, oSF)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, oSF, Font, FontSMALL})
         End Try
     End Sub
     ''' <summary>
@@ -236,9 +239,9 @@ Partial Friend Class PR_940_23
 
         oRect = C1PdfDocument1.PageRectangle
         oSF = New StringFormat()
+        Dim img As Image = Nothing
         Try
 
-            Dim img As Image = Nothing
             C1PdfDocument1.NewPage()
 
             Select Case Val(g_Year)
@@ -350,8 +353,8 @@ Partial Friend Class PR_940_23
             ' at X 570.
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox236.Text, 2, False), Font, Brushes.Black, oRect, oSF)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, oSF, Font, FontSMALL})
         End Try
 
     End Sub
@@ -379,9 +382,9 @@ Partial Friend Class PR_940_23
         oRect = C1PdfDocument1.PageRectangle
         oSF = New StringFormat()
 
+        Dim img As Image = Nothing
         Try
 
-            Dim img As Image = Nothing
             C1PdfDocument1.NewPage()
 
             Select Case Val(g_Year)
@@ -433,8 +436,8 @@ Partial Friend Class PR_940_23
             ' This amount is right-aligned, so it ends at X 560 on the same line as TextBox69.
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox70.Text, 2, False), Font, Brushes.Black, oRect, oSF)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, oSF, Font, FontSMALL})
         End Try
 
     End Sub
