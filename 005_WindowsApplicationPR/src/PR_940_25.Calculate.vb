@@ -121,12 +121,12 @@ Partial Class PR_940_25
 
 
                 ' Quarters are rounded one by one and leave out the credit-reduction amount, so
-                ' their sum can fall short of the total. For example, a total of 1,260.00 against
-                ' quarters summing to 1,259.98 adds 0.02 to the fourth quarter. A shortfall always
+                ' their sum can differ from the total. For example, a total of 1,260.00 against
+                ' quarters summing to 1,259.98 adds 0.02 to the fourth quarter. Any difference
                 ' goes to the fourth quarter, so the quarters add up to the total.
                 If Not Decimal.Compare(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text)) = 0 Then
 
-                    If Decimal.Compare(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text)) > 0 Then
+                    If Decimal.Compare(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text)) <> 0 Then
                         myTextBoxArray7(3).Text = FormatNumber(Decimal.Add(Decimal.Parse(myTextBoxArray7(3).Text), Decimal.Subtract(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text))), 2)
                         myTextBoxArray7(4).Text = TextBox24.Text
                     End If
