@@ -208,7 +208,7 @@ Partial Friend Class PR_940_25
 
                             If obj.TaxMethod Then
                                 If TotalWage1 < maxAmount Then
-                                    Dim index As Integer = listState.item(obj.SUICode.ToString.ToUpper)
+                                    Dim index As Integer = listState.IndexOf(obj.SUICode.ToString.ToUpper)
                                     myTextBoxArray6(index).Text = "X"
 
                                     Dim value As Decimal
@@ -323,15 +323,9 @@ Partial Friend Class PR_940_25
                         End Select
 
 
-                        If (TotalWage1 + obj.TotalAmount > maxAmount) Then
-                            TotalWage1 = maxAmount
-                        Else
-                            TotalWage1 = TotalWage1 + obj.TotalAmount
-                        End If
-
                         If obj.TaxMethod Then
                             If TotalWage1 < maxAmount Then
-                                Dim index As Integer = listState.item(obj.SUICode.ToString)
+                                Dim index As Integer = listState.IndexOf(obj.SUICode.ToString.ToUpper)
                                 myTextBoxArray6(index).Text = "X"
                                 Dim value As Decimal
                                 If (myTextBoxArray3(index).Text.Length = 0) Then
@@ -354,6 +348,12 @@ Partial Friend Class PR_940_25
 
 
                             End If
+                        End If
+
+                        If (TotalWage1 + obj.TotalAmount > maxAmount) Then
+                            TotalWage1 = maxAmount
+                        Else
+                            TotalWage1 = TotalWage1 + obj.TotalAmount
                         End If
                         Else
                             TotalatMoment = TotalatMoment + obj.TotalAmount
