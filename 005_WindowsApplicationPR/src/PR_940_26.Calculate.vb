@@ -132,11 +132,13 @@ Partial Friend Class PR_940_26
             ' Equal liability and deposits go to the overpayment branch, which shows 0.00.
             If Decimal.Parse(TextBox24.Text) > Decimal.Parse(TextBox25.Text) Then
                 TextBox26.Text = FormatNumber(Decimal.Parse(TextBox24.Text) - Decimal.Parse(TextBox25.Text), 2)
+                TextBox27.Text = ""
                 TextBox70.Text = TextBox26.Text
                 CheckBox2.Checked = False
                 CheckBox3.Checked = False
             Else
                 TextBox27.Text = FormatNumber(Decimal.Parse(TextBox25.Text) - Decimal.Parse(TextBox24.Text), 2)
+                TextBox26.Text = ""
                 TextBox70.Text = "Overpayment"
                 CheckBox3.Checked = True
             End If
