@@ -202,7 +202,7 @@ Partial Friend Class PR_940_26
                         Else
                             If (Not (j.EmployeeFUTA AndAlso j.FUTA) = False) Then
                                 ' This is the pre-tax deduction counterpart of the pay branch
-                                ' above. Here tmpQ is updated before the state share is taken.
+                                ' above. Here too tmpQ is updated after the state share is taken.
                                 tmpSubject += j.TotalAmount
 
                                 If Qyt = 1 Then
@@ -252,17 +252,11 @@ Partial Friend Class PR_940_26
                                     End If
                                 End If
 
-                                If (tmpQ + j.TotalAmount) > decMax Then
-                                    tmpQ = decMax
-                                Else
-                                    tmpQ += j.TotalAmount
-                                End If
-
                                 If j.EmployeeFUTA Then
                                     If tmpQ < decMax Then
                                         ' Same lookup as the pay branch, so a missing code also
                                         ' throws here.
-                                        Dim d As Integer = listState.IndexOf(j.SUICode.ToString())
+                                        Dim d As Integer = listState.IndexOf(j.SUICode.ToString.ToUpper())
                                         myTextBoxArray6(d).Text = "*"
 
                                         If myTextBoxArray3(d).Text.Length = 0 Then
@@ -279,6 +273,12 @@ Partial Friend Class PR_940_26
                                             myTextBoxArray3(d).Text = FormatNumber(p, 2)
                                         End If
                                     End If
+                                End If
+
+                                If (tmpQ + j.TotalAmount) > decMax Then
+                                    tmpQ = decMax
+                                Else
+                                    tmpQ += j.TotalAmount
                                 End If
                             Else
                                 s += j.TotalAmount
