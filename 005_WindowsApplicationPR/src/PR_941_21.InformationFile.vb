@@ -31,7 +31,7 @@ Partial Friend Class PR_941_21
         ' Indentation only affects layout; readers see the same elements and values.
         p_xmlsettings.Indent = True
 
-        Dim p_xmlWriter As Xml.XmlWriter = Xml.XmlWriter.Create(p_strOutputFilePath, p_xmlsettings)
+        Using p_xmlWriter As Xml.XmlWriter = Xml.XmlWriter.Create(p_strOutputFilePath, p_xmlsettings)
         With p_xmlWriter
             .WriteStartDocument()
 
@@ -471,6 +471,7 @@ Partial Friend Class PR_941_21
             .WriteEndDocument()
             .Close()
         End With
+        End Using
 
     End Sub
 
