@@ -192,14 +192,14 @@ Partial Class PR_941_21
             Call RetrieveCompanyInfomation(arrInfor)
 
             ' Key 0 holds the ID number. It is trimmed, the dashes are removed, and each character
-            ' goes into its own box. For example, 12-3456789 fills nine boxes in both arrays. Each
-            ' array needs at least as many boxes as there are characters left.
+            ' goes into its own box. For example, 12-3456789 fills nine boxes in both arrays.
+            ' Characters past the ninth box are left out.
             strDBNumber = CStr(arrInfor.Item(0))
             ' An empty ID number leaves both digit arrays untouched.
             If Len(strDBNumber) <> 0 Then
                 strDBNumber = Trim(strDBNumber)
                 strDBNumber = Replace(strDBNumber, "-", "")
-                For i = 0 To strDBNumber.Length - 1
+                For i = 0 To Math.Min(strDBNumber.Length, myTextBoxArray1.Length) - 1
                     myTextBoxArray1(i).Text = strDBNumber.Chars(i).ToString
                     myTextBoxArray2(i).Text = strDBNumber.Chars(i).ToString
                 Next
@@ -248,7 +248,7 @@ Partial Class PR_941_21
             strDBNumber = arrPreparerInfor.Item(19)
             strDBNumber = Trim(strDBNumber)
             If strDBNumber.Length > 5 Then
-                myTextBoxArray4(i).Text = strDBNumber
+                myTextBoxArray4(0).Text = strDBNumber
             Else
                 ' A value of five characters or fewer fills myTextBoxArray4 one character per box,
                 ' starting at index 0.
