@@ -196,7 +196,7 @@ Partial Class PR_941_21
                         End If
                     Next
 
-                ElseIf FormatNumber(Me.TextBox119.Text, 2) > 0 Then
+                ElseIf Me.TextBox119.TextLength > 0 AndAlso FormatNumber(Me.TextBox119.Text, 2) > 0 Then
                     Me.TextBox119.Text = FormatNumber(Module_StringFormat.ToDecimal(Me.TextBox119.Text) + dblDeposit, 2)
                     For idx As Integer = 31 To 1 Step -1
                         If Me.Month_2.Item(idx).Text.ToString().Length > 0 Then
