@@ -30,6 +30,7 @@ Partial Class PR_941_21_Q2
 
         Dim writer As XmlWriter
         writer = XmlWriter.Create(strXMLFileNameWithPath, settings)
+        Try
 
         With writer
 
@@ -608,5 +609,8 @@ Partial Class PR_941_21_Q2
             .Close()
 
         End With
+        Finally
+            writer.Close()
+        End Try
     End Sub
 End Class
