@@ -164,7 +164,7 @@ Partial Class PR_941_22
             ' A value longer than five characters goes into one box whole. A shorter value is
             ' split one character per box.
             If strTemp.Length > 5 Then
-                myTextBoxArray4(i).Text = strTemp
+                myTextBoxArray4(0).Text = strTemp
             Else
                 For i = 0 To strTemp.Length - 1
                     myTextBoxArray4(i).Text = strTemp.Chars(i).ToString
