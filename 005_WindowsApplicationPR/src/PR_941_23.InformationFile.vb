@@ -23,6 +23,7 @@ Partial Friend Class PR_941_23
         Dim settings As XmlWriterSettings = New XmlWriterSettings()
         settings.Indent = True
         Dim writer As XmlWriter = XmlWriter.Create(strFullFileName, settings)
+        Try
         With writer
 
             ' Begin the document.
@@ -509,6 +510,12 @@ Partial Friend Class PR_941_23
             ' Close the writer.
             .Close()
         End With
+        Catch
+            ' Release the file and remove the incomplete copy before passing the error on.
+            writer.Close()
+            System.IO.File.Delete(strFullFileName)
+            Throw
+        End Try
     End Sub
 
     ''' <summary>
