@@ -72,7 +72,7 @@ Partial Class PR_941_24
             ' Values longer than five characters go whole into a single box; shorter ones are
             ' spread one character per box.
             If l_EFTPS.Length > 5 Then
-                myTextBoxArray4(l_iCount).Text = l_EFTPS
+                myTextBoxArray4(0).Text = l_EFTPS
             Else
                 For l_iCount = 0 To l_EFTPS.Length - 1
                     myTextBoxArray4(l_iCount).Text = l_EFTPS.Chars(l_iCount).ToString
@@ -331,6 +331,7 @@ Partial Class PR_941_24
             TextBox153.Text = "0.00"
             CheckBox3.Checked = True
         Else
+            TextBox28.Text = ""
             TextBox27.Text = FormatNumber(ToDecimal(TextBox187.Text) - ToDecimal(TextBox26.Text), 2)
             TextBox153.Text = TextBox27.Text
             CheckBox2.Checked = False
