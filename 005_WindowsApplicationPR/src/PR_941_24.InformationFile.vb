@@ -50,7 +50,7 @@ Partial Class PR_941_24
         settings.Indent = True
         ' Indent only adds line breaks and spacing for readability. Text written below is escaped
         ' by the writer, so characters such as & or < in a box do not break the XML.
-        Dim writerXML As XmlWriter = XmlWriter.Create(strToBeProcessedFullFileName, settings)
+        Using writerXML As XmlWriter = XmlWriter.Create(strToBeProcessedFullFileName, settings)
 
         ' XmlWriter offers a simple, stream-based way of creating XML documents.
         With writerXML
@@ -356,6 +356,7 @@ Partial Class PR_941_24
             ' the document may never reach disk, and the file stays locked.
             .Close()
         End With
+        End Using
     End Sub
 
 End Class
