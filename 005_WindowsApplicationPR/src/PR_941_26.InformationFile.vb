@@ -53,7 +53,7 @@ Partial Friend Class PR_941_26
         settings = New XmlWriterSettings
 
         settings.Indent = True
-        Dim xmlWrt As XmlWriter = XmlWriter.Create(Full_path, settings)
+        Using xmlWrt As XmlWriter = XmlWriter.Create(Full_path, settings)
 
         With xmlWrt
 
@@ -319,6 +319,7 @@ Partial Friend Class PR_941_26
             Next
 
             .WriteEndElement()
+            .WriteEndElement()
 
             ' Unlike the Rundown amounts, Value_7 to Value_10 are written as typed, so an empty
             ' box gives an empty element.
@@ -343,6 +344,7 @@ Partial Friend Class PR_941_26
             .Close()
 
         End With
+        End Using
 
     End Sub
 
