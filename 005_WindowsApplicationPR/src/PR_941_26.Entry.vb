@@ -284,7 +284,15 @@ Partial Class PR_941_26
             If System.IO.File.Exists(strDestinationFullPath) Then My.Computer.FileSystem.DeleteFile(strDestinationFullPath)
 
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class

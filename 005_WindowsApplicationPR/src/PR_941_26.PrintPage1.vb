@@ -48,6 +48,7 @@ Partial Friend Class PR_941_26
         Dim intY As Integer = 0
         lnX = 0.725D
         lnY = 0.713D
+        Dim oImage As Image = Nothing
         Try
             ' Control Locations inside a scrolled panel are shifted by the scroll offset.
             ' Scrolling back to the top makes them match the unscrolled layout the scale factors
@@ -55,7 +56,6 @@ Partial Friend Class PR_941_26
             If C1PictureBox1.Bounds.Location.Y < 0 Then
                 Panel1.AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
-            Dim oImage As Image = Nothing
             ' Only 2026 and 2027 have a form image; any other g_Year leaves oImage as Nothing.
             Select Case g_Year
                 Case 2026
@@ -270,7 +270,8 @@ Partial Friend Class PR_941_26
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox26.Text, 2, False), sFont, Brushes.Black, mRect, sFormat)
             mRect.Y = intY + TextBox27.Location.Y * lnY
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox27.Text, 2, False), sFont, Brushes.Black, mRect, sFormat)
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {oImage, sFont, newFont, sFormat})
         End Try
 
     End Sub
