@@ -49,6 +49,7 @@ Partial Friend Class PR_941_26
 
         Dim rectF1 As RectangleF = Me.C1PdfDocument1.PageRectangle
         Dim objStringFormat As StringFormat = New StringFormat()
+        Dim imageSignature3 As Image = Nothing
 
         Try
             ' Control Locations are read below as page positions. If the panel is scrolled, they
@@ -57,8 +58,6 @@ Partial Friend Class PR_941_26
             If Me.C1PictureBox2.Bounds.Location.Y < 0 Then
                 Me.Panel2.AutoScrollPosition = New Point(0, 0)
             End If
-
-            Dim imageSignature3 As Image = Nothing
 
             ' The page exists from here on. An error in any later step still leaves this page in
             ' the PDF, holding whatever was drawn before the error.
@@ -274,6 +273,8 @@ Partial Friend Class PR_941_26
 
         Catch ex As Exception
 
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imageSignature3, objStringFormat, fntDynamic_Small, fntDynamic_Small_Ver1})
         End Try
     End Sub
 
