@@ -23,16 +23,15 @@ Partial Class PR_941_26
         Dim leftPos As Integer = 0
         Dim topPos As Integer = 0
         Dim strFormat As System.Drawing.StringFormat
-        Dim imgLogo As Image
+        Dim imgLogo As Image = Nothing
         rectF = C1PdfDocument1.PageRectangle
         strFormat = New StringFormat
 
         Try
             imgLogo = Nothing
 
-            ' The page is added before the form image is loaded. If loading or drawing fails,
-            ' control goes to the Catch and the page stays in the document with whatever was drawn
-            ' up to that point.
+            ' The page is added before the form image is loaded. If loading or drawing fails, the
+            ' error goes to ActPrint_Click, which reports it and saves no partly drawn form.
             C1PdfDocument1.NewPage()
 
             ' This only scrolls the on-screen panel back to the top when the picture box has moved
@@ -362,7 +361,8 @@ Partial Class PR_941_26
             rectF.Y = topPos + 715
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox152.Text, 2, False), textFont, Brushes.Black, rectF, strFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imgLogo, textFont, textFont2, strFormat})
         End Try
 
     End Sub
