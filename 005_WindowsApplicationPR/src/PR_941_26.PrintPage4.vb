@@ -29,8 +29,8 @@ Partial Class PR_941_26
         Dim _y As Integer = 0
         rc = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
+        Dim img As Image = Nothing
         Try
-            Dim img As Image = Nothing
 
             C1PdfDocument1.NewPage()
 
@@ -81,7 +81,7 @@ Partial Class PR_941_26
             C1PdfDocument1.DrawString(TextBox159.Text, fntData_11, Brushes.Black, rc, sf)
             rc.Y = _y + 652
             C1PdfDocument1.DrawString(TextBox158.Text, fntData_11, Brushes.Black, rc, sf)
-            rc.Y = _y + 660
+            rc.Y = _y + 666
             C1PdfDocument1.DrawString(TextBox157.Text, fntData_11, Brushes.Black, rc, sf)
             rc.Y = _y + 680
             ' The three fields share one line separated by single spaces, so an empty field still
@@ -96,7 +96,8 @@ Partial Class PR_941_26
             rc.X = _x + 450
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), fntData_11, Brushes.Black, rc, sf)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, fntData_11, fntSmall, sf})
         End Try
 
     End Sub
