@@ -145,7 +145,7 @@ Partial Friend Class PR_943_21
             Me.TextBox440.Text = FormatNumber(dblAccumFedLiab, 2)
 
         Catch excError As Exception
-
+            MsgBox(excError.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
