@@ -78,8 +78,8 @@ Partial Friend Class PR_943_21
                         If Not myObjRowTotalAmount.Item(i).EFICA Then
                             decSSTaxWage += myObjRowTotalAmount.Item(i).TotalAmount
                         End If
-                        If Not myObjRowTotalAmount.Item(i).EmployeeFICA Then
-                            decSSTaxWage += myObjRowTotalAmount.Item(i).TotalAmount
+                        If Not myObjRowTotalAmount.Item(i).EMED Then
+                            decMedTaxWage += myObjRowTotalAmount.Item(i).TotalAmount
                         End If
                         If myObjRowTotalAmount.Item(i).MED And Not myObjRowTotalAmount.Item(i).EmployeeMed Then
                             decHiMedTaxWage += myObjRowTotalAmount.Item(i).TotalAmount
@@ -130,6 +130,7 @@ Partial Friend Class PR_943_21
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
