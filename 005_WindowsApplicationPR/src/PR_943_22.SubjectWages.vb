@@ -105,8 +105,8 @@ Partial Class PR_943_22
                             If Not qPayInfo.Item(I).FICA Then
                                 decWagesToSSTax = decWagesToSSTax + qPayInfo.Item(I).TotalAmount
                             End If
-                            If Not qPayInfo.Item(I).EFICA Then
-                                decWagesToSSTax = decWagesToSSTax + qPayInfo.Item(I).TotalAmount
+                            If Not qPayInfo.Item(I).EMED Then
+                                decWagesToMedTax = decWagesToMedTax + qPayInfo.Item(I).TotalAmount
                             End If
                             If qPayInfo.Item(I).EmployeeMed And Not qPayInfo.Item(I).MED Then
                                 decWagesToAddHiMedTax = decWagesToAddHiMedTax + qPayInfo.Item(I).TotalAmount
