@@ -104,8 +104,8 @@ Partial Class PR_943_23
                 For lngIndex3 As Object = 0 To listCheckItems.Count - 1
 
                     ' The value left after the loop is the one used for the threshold lookup
-                    ' below. A null or non-numeric status throws, and the outer Catch then ends
-                    ' all remaining employees, keeping the totals added so far.
+                    ' below. A null or non-numeric status throws, and the outer Catch shows the
+                    ' error and ends all remaining employees.
                     intFederalMaritalStatus = Integer.Parse(listCheckItems.Item(lngIndex3).EmployeeFederalMaritalStatus)
 
                     ' PayType True marks a pay line. False marks a pre-tax deduction.
@@ -127,14 +127,14 @@ Partial Class PR_943_23
                         'now again get wages subject to social security and medicare from pre tax deductions
                         If listCheckItems.Item(lngIndex3).TaxMethod = 2 Then
 
-                            ' With TaxMethod 2 the flags are read inversely. An unset FICA and an
-                            ' unset EFICA each add the amount.
+                            ' With TaxMethod 2 the flags are read inversely. An unset FICA adds the
+                            ' amount to Social Security wages, and an unset EMED to Medicare wages.
                             If Not listCheckItems.Item(lngIndex3).FICA Then
                                 decTotalWagesToSSTax += listCheckItems.Item(lngIndex3).TotalAmount
                             End If
 
-                            If Not listCheckItems.Item(lngIndex3).EFICA Then
-                                decTotalWagesToSSTax += listCheckItems.Item(lngIndex3).TotalAmount
+                            If Not listCheckItems.Item(lngIndex3).EMED Then
+                                decTotalWagesToMed += listCheckItems.Item(lngIndex3).TotalAmount
                             End If
 
                             If listCheckItems.Item(lngIndex3).EmployeeMed And Not listCheckItems.Item(lngIndex3).MED Then
@@ -202,7 +202,7 @@ Partial Class PR_943_23
             Next
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
