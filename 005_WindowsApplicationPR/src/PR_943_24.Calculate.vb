@@ -82,9 +82,13 @@ Partial Friend Class PR_943_24
 
             'SSN
             l_strMstT2 = Trim(l_strMstT2)
-            For l_intCount = 0 To l_strMstT2.Length - 1
-                myTextBoxArray1(l_intCount).Text = l_strMstT2.Chars(l_intCount).ToString
-            Next
+            If l_strMstT2.Length > 5 Then
+                myTextBoxArray1(0).Text = l_strMstT2
+            Else
+                For l_intCount = 0 To l_strMstT2.Length - 1
+                    myTextBoxArray1(l_intCount).Text = l_strMstT2.Chars(l_intCount).ToString
+                Next
+            End If
             TextBox443.Text = l_hstbPreparer.Item(0)
             TextBox43.Text = l_hstbPreparer.Item(2)
             ' The signer name comes from the company record when the setup flag is on, and from
@@ -168,6 +172,7 @@ Partial Friend Class PR_943_24
             ' apply.
             TextBox20.Text = FormatNumber(Decimal.Parse(TextBox455.Text) - Decimal.Parse(TextBox460.Text), 2)
             TextBox153.Text = TextBox20.Text
+            TextBox47.Text = String.Empty
             CheckBox2.Checked = False
             CheckBox3.Checked = False
             CheckBox2.Enabled = False
@@ -177,6 +182,7 @@ Partial Friend Class PR_943_24
             ' preselected.
             TextBox47.Text = FormatNumber(Decimal.Parse(TextBox460.Text) - Decimal.Parse(TextBox455.Text), 2)
             TextBox153.Text = "0.00"
+            TextBox20.Text = String.Empty
             CheckBox3.Checked = True
             CheckBox2.Enabled = True
             CheckBox3.Enabled = True
