@@ -92,7 +92,7 @@ Partial Friend Class PR_943_24
                 For intPayCount = 0 To lstEmployeeAllPays.Count - 1
                     ' After the loop, intAge holds the value from this employee's last record.
                     ' That value is what the additional Medicare limit is looked up with below.
-                    intAge = Integer.Parse(lstEmployeeAllPays(intPayCount).ID)
+                    intAge = Integer.Parse(lstEmployeeAllPays(intPayCount).EmployeeFederalMaritalStatus)
 
                     If lstEmployeeAllPays(intPayCount).PayType Then
                         If lstEmployeeAllPays(intPayCount).FICA Then
@@ -112,8 +112,8 @@ Partial Friend Class PR_943_24
                                 decWageSSTax += lstEmployeeAllPays(intPayCount).TotalAmount
                             End If
 
-                            If Not lstEmployeeAllPays(intPayCount).EFICA Then
-                                decWageSSTax += lstEmployeeAllPays(intPayCount).TotalAmount
+                            If Not lstEmployeeAllPays(intPayCount).MED Then
+                                decWageMedTax += lstEmployeeAllPays(intPayCount).TotalAmount
                             End If
 
                             If lstEmployeeAllPays(intPayCount).EmployeeMed And Not lstEmployeeAllPays(intPayCount).MED Then
@@ -159,7 +159,7 @@ Partial Friend Class PR_943_24
                 End If
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
