@@ -78,8 +78,8 @@ Partial Friend Class PR_943_25
                             If (Not searchReturn.Item(IndexobjectY).FICA) Then
                                 decEmployeeWageToSSTax += searchReturn.Item(IndexobjectY).TotalAmount
                             End If
-                            If (Not searchReturn.Item(IndexobjectY).EFICA) Then
-                                decEmployeeWageToSSTax += searchReturn.Item(IndexobjectY).TotalAmount
+                            If (Not searchReturn.Item(IndexobjectY).EMED) Then
+                                decEmployeeWageToMedTax += searchReturn.Item(IndexobjectY).TotalAmount
                             End If
                             If (searchReturn.Item(IndexobjectY).EmployeeMed And Not searchReturn.Item(IndexobjectY).MED) Then
                                 decEmployeeWageToAddHiMedTax += searchReturn.Item(IndexobjectY).TotalAmount
@@ -124,6 +124,7 @@ Partial Friend Class PR_943_25
                 End If
             Next
         Catch ex
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 End Class
