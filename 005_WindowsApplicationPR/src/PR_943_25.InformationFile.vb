@@ -31,7 +31,7 @@ Partial Class PR_943_25
         ' Indent only affects layout. Element names and text content are the same with or without
         ' it.
         settings.Indent = True
-        Dim writer As XmlWriter = XmlWriter.Create(strEmployerXmlPath, settings)
+        Using writer As XmlWriter = XmlWriter.Create(strEmployerXmlPath, settings)
 
         With writer
             .WriteStartDocument()
@@ -477,6 +477,7 @@ Partial Class PR_943_25
             ' incomplete.
             .Close()
         End With
+        End Using
 
     End Sub
 
