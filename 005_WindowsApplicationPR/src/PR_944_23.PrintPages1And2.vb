@@ -208,7 +208,8 @@ Partial Friend Class PR_944_23
             e_RectF.Y = e_StartY + (TextBox18.Location.Y * intVerticalSpace)
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox18.Text, 2, False), e_Font, Brushes.Black, e_RectF, e_StringFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {e_Image, e_Font, e_Font_Topic, e_StringFormat})
         End Try
 
     End Sub
@@ -341,7 +342,8 @@ Partial Friend Class PR_944_23
                 Next
             End If
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {e_Image, e_Font, e_Font_Topic, e_StringFormat})
         End Try
 
     End Sub
