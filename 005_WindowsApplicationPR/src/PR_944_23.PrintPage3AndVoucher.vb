@@ -8,8 +8,8 @@ Partial Friend Class PR_944_23
 
     ''' <summary>
     ''' Adds one page to C1PdfDocument1 with the scanned form as background and each field's text
-    ''' laid over it. Any exception stops drawing the rest of the page without any report, but the
-    ''' page added by NewPage stays in the document.
+    ''' laid over it. Any exception stops drawing the rest of the page and goes to ActPrint_Click,
+    ''' which reports it and saves no PDF.
     ''' </summary>
     Private Sub PrintPage_3()
 
@@ -25,6 +25,7 @@ Partial Friend Class PR_944_23
         Dim iW_Ratio As Decimal = 74 / 100
         Dim iH_Ratio As Decimal = 712 / 1000
 
+        Dim img As System.Drawing.Image = Nothing
         Try
             ' When Panel3 is scrolled, child Locations shift by the scroll offset. Resetting the
             ' scroll first makes every Location read below the unscrolled design position, so this
@@ -33,7 +34,6 @@ Partial Friend Class PR_944_23
             If p.Y < 0 Then
                 Panel3.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim img As System.Drawing.Image = Nothing
             C1PdfDocument1.NewPage()
             ' A background image is loaded only when g_Year is 2023.
             If Utility.g_Year = 2023 Then
@@ -281,7 +281,8 @@ Partial Friend Class PR_944_23
 
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox105.Text, 2, False), printFont, Brushes.Black, rect, sf)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, printFont, printFont_sign, sf})
         End Try
 
     End Sub
@@ -300,6 +301,7 @@ Partial Friend Class PR_944_23
         Dim iW_Ratio As Decimal = 74 / 100
         Dim iH_Ratio As Decimal = 712 / 1000
 
+        Dim img As System.Drawing.Image = Nothing
         Try
             ' Resets Panel4's scroll so that the Locations read below are the unscrolled
             ' positions.
@@ -307,7 +309,6 @@ Partial Friend Class PR_944_23
             If p.Y < 0 Then
                 Panel4.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim img As System.Drawing.Image = Nothing
             C1PdfDocument1.NewPage()
             ' The background image is loaded only for 2023.
             If Utility.g_Year = 2023 Then
@@ -357,7 +358,8 @@ Partial Friend Class PR_944_23
             rect.X = iStartX + p.X * iW_Ratio
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox153.Text, 2, False), printFont, Brushes.Black, rect, sf)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, printFont, printFont_sign, sf})
         End Try
 
     End Sub
