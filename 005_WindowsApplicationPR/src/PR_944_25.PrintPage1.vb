@@ -74,6 +74,7 @@ Partial Class PR_944_25
         Y_Twips = 0.712D
 
 
+        Dim bmp As Image = Nothing
         Try
 
             Dim t1 As Rectangle = C1PictureBox1.Bounds
@@ -88,11 +89,10 @@ Partial Class PR_944_25
 
             End If
 
-            Dim bmp As Image = Nothing
             Dim intYear As Integer
             intYear = g_Year
             ' The background image is loaded only for 2025. For any other year bmp stays Nothing
-            ' when it is drawn.
+            ' and no background is drawn.
             If intYear = 2025 Then
 
                 bmp = Image.FromFile(g_strPayrollImagePath & eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(826732))
@@ -101,7 +101,9 @@ Partial Class PR_944_25
 
             ' The background covers the whole page and must be drawn before the text, or it would
             ' cover what was written.
-            C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+            If bmp IsNot Nothing Then
+                C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+            End If
 
 
 
@@ -260,8 +262,8 @@ Partial Class PR_944_25
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox18.Text, 2, False), PrintFont, Brushes.Black, rect, stringFormat)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {bmp, PrintFont, PrintFont1, stringFormat})
         End Try
     End Sub
 
