@@ -224,6 +224,7 @@ Partial Friend Class PR_ATFEntriesNew
 
             ' A new menu is built on every right-click. Show returns at once, so the handlers are
             ' attached before any item can be clicked.
+            AddHandler m_menu.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf m_menu.Dispose))
             m_menu.Show(C1FlexGrid1, New Point(e.X, e.Y))
             AddHandler m_menu.Items(0).Click, AddressOf AddPayType_Click
             AddHandler m_menu.Items(1).Click, AddressOf DeletePayType_Click
@@ -258,8 +259,8 @@ Partial Friend Class PR_ATFEntriesNew
             ' Read-only access, so change tracking is turned off.
             db.ObjectTrackingEnabled = False
 
-            ' First throws when no check has this Id. The empty Catch then leaves the form as it
-            ' was.
+            ' First throws when no check has this Id. The Catch then shows the error and blocks
+            ' saving.
             dtChk_Main = db.Main_CheckRegister.Where(Function(x) x.Id = CheckID).Select(Function(y) y).First
 
             If dtChk_Main IsNot Nothing Then
@@ -288,6 +289,8 @@ Partial Friend Class PR_ATFEntriesNew
 
             End If
         Catch ex As Exception
+            Me.ActOk.Enabled = False
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -320,6 +323,7 @@ Partial Friend Class PR_ATFEntriesNew
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
