@@ -208,6 +208,7 @@ Partial Friend Class PR_ATFEntriesNew
             objContextMenu.Items.Add("Add Pre Tax Deducts")
             objContextMenu.Items.Add("Delete Pre Tax Deducts")
 
+            AddHandler objContextMenu.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf objContextMenu.Dispose))
             objContextMenu.Show(C1FlexGrid3, New Point(e.X, e.Y))
 
             ' Handlers are attached to the new menu each time, so each click runs one add or
@@ -256,7 +257,7 @@ Partial Friend Class PR_ATFEntriesNew
                         ' Hours may be typed as h:mm, so 7:30 becomes 7 + 30/60 = 7.50.
                         dblTmp = CDec(Val(strArr(1)) / 60 + Val(strArr(0)))
                     Else
-                        dblTmp = FormatNumber(strTemp, 2)
+                        If IsNumeric(strTemp) Then dblTmp = FormatNumber(strTemp, 2)
                     End If
 
                     ' A zero result leaves the cell blank rather than showing 0.00.
