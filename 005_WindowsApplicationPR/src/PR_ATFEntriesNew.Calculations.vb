@@ -27,10 +27,11 @@ Partial Class PR_ATFEntriesNew
 
                 strPayType = C1FlexGrid1(intRow, 0)
 
+                If String.IsNullOrEmpty(strPayType) Then Continue For
 
-                ' First throws when no pay type matches. The Try then ends the loop, so later rows
-                ' are not added, and slots keep only what was summed so far.
-                Dim payTypeInfo As Object = dbcontext.PR_PayType.Where(Function(p) p.IdDescription = CDbl(strPayType)).First
+                ' Rows whose pay type is empty or has no match are skipped, and the later rows are
+                ' still added.
+                Dim payTypeInfo As Object = dbcontext.PR_PayType.Where(Function(p) p.IdDescription = CDbl(strPayType)).FirstOrDefault
 
                 If IsNothing(payTypeInfo) = False Then
 
@@ -84,8 +85,9 @@ Partial Class PR_ATFEntriesNew
 
                     strPayType = C1FlexGrid3(intRow, 0)
 
+                    If String.IsNullOrEmpty(strPayType) Then Continue For
 
-                    Dim preTaxTypeInfo As Object = dbcontext.PR_PreTaxDeduction.Where(Function(p) p.IdDescription = CDbl(strPayType)).First
+                    Dim preTaxTypeInfo As Object = dbcontext.PR_PreTaxDeduction.Where(Function(p) p.IdDescription = CDbl(strPayType)).FirstOrDefault
 
                     If IsNothing(preTaxTypeInfo) = False Then
 
@@ -165,7 +167,8 @@ Partial Class PR_ATFEntriesNew
             Dim dtmPayDate As Date
             Dim strMaritalStatus As Nullable(Of Int16)
 
-            ' A blank or unparsable date throws here, and the tax cells stay as they were.
+            ' A blank or unparsable date throws here; the Catch reports it and the tax cells stay
+            ' as they were.
             dtmPayDate = Date.Parse(C1DateEdit1.Value)
             intYear = dtmPayDate.Year
 
@@ -173,7 +176,8 @@ Partial Class PR_ATFEntriesNew
 
             dbcontext.ObjectTrackingEnabled = False
 
-            Dim employeeInfo = dbcontext.PR_EmployeeInfo.Where(Function(p) p.Id = lngEmployeeID).First
+            ' No employee picked yet (id 0) finds none, and nothing is worked out.
+            Dim employeeInfo = dbcontext.PR_EmployeeInfo.Where(Function(p) p.Id = lngEmployeeID).FirstOrDefault
 
             If IsNothing(employeeInfo) = False Then
 
@@ -198,7 +202,7 @@ Partial Class PR_ATFEntriesNew
                 ' State tax is worked out only for program type "SC" and an employee with SDI set.
                 If intProgramType = "SC" Then
                     If employeeInfo.SDI Then
-                        dblStateAmount = Module_CreateCheck.CalculateStateOtherTax_Check(intYear, intProgramType, lngEmployeeID, C1DateEdit1.ToString, arrWages(2), employeeInfo.PayPeriod, employeeInfo.StateMaritalStatus, employeeInfo.FedExempt, employeeInfo.StateExempt, employeeInfo.AddCode1, ComboBox4.Text, employeeInfo.EmpType, True)
+                        dblStateAmount = Module_CreateCheck.CalculateStateOtherTax_Check(intYear, intProgramType, lngEmployeeID, C1DateEdit1.Value, arrWages(2), employeeInfo.PayPeriod, employeeInfo.StateMaritalStatus, employeeInfo.FedExempt, employeeInfo.StateExempt, employeeInfo.AddCode1, ComboBox4.Text, employeeInfo.EmpType, True)
                         C1FlexGrid2(5, 1) = IIf(dblStateAmount > 0, dblStateAmount, 0)
                     End If
                 End If
@@ -206,7 +210,7 @@ Partial Class PR_ATFEntriesNew
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -251,6 +255,7 @@ Partial Class PR_ATFEntriesNew
             popup.Show(C1FlexGrid4, New Point(e.X, e.Y))
             AddHandler popup.Items(0).Click, AddressOf DeleteMiscType_Click
             AddHandler popup.Items(1).Click, AddressOf AddMiscType_Click
+            AddHandler popup.Closed, Sub(s As Object, args As ToolStripDropDownClosedEventArgs) C1FlexGrid4.BeginInvoke(New MethodInvoker(AddressOf popup.Dispose))
 
         End If
     End Sub
