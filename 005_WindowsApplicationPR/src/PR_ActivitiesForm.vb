@@ -23,7 +23,7 @@ Partial Class PR_ActivitiesForm
         End Select
 
         ' Rows.Count includes the fixed header row.
-        If C1FlexGrid1.Rows.Count > 0 Then
+        If C1FlexGrid1.Rows.Count > 1 Then
             ActDelete.Enabled = True
             ActUpdate.Enabled = True
             ActPrint.Enabled = True
@@ -50,6 +50,8 @@ Partial Class PR_ActivitiesForm
             C1FlexGrid1.Cols(1).Visible = False
             C1FlexGrid1.DrawMode = C1.Win.C1FlexGrid.DrawModeEnum.OwnerDraw
         Catch ex As Exception
+            C1FlexGrid1.DataSource = Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -118,6 +120,8 @@ Partial Class PR_ActivitiesForm
             C1FlexGrid1.Cols(5).Caption = "Date Of Termination"
             C1FlexGrid1.DrawMode = C1.Win.C1FlexGrid.DrawModeEnum.OwnerDraw
         Catch ex As Exception
+            C1FlexGrid1.DataSource = Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
@@ -180,6 +184,12 @@ Partial Class PR_ActivitiesForm
             Case AME_Form._PR_TaxDepositPayee
                 AddNewTaxDepositPayee()
         End Select
+        ' A first record added to a list opened empty enables what UpdateScreen left off.
+        If C1FlexGrid1.Rows.Count > 1 Then
+            ActDelete.Enabled = True
+            ActUpdate.Enabled = True
+            ActPrint.Enabled = True
+        End If
     End Sub
     Private Sub AddNewTaxDepositPayee()
         Dim objForm As New PR_AddNewTaxDepositPayee
