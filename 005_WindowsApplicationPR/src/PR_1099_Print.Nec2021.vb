@@ -98,11 +98,14 @@ Partial Class PR_1099_Print
         Dim strFormat As StringFormat = New StringFormat()
         Dim m_objSecurity As New WELSANOR.MainSecurityManager
         Dim l_decryptBuff As String
+        Dim db As MyDatabaseContext = Nothing
+        ' The document reads the font, format and image until Print_1099_Nec has saved it.
+        m_PrintResources.AddRange(New IDisposable() {DataFont, strFormat, img})
         Try
             Dim rowId As Long
             strFormat.LineAlignment = StringAlignment.Center
             strFormat.Alignment = StringAlignment.Near
-            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
+            db = New MyDatabaseContext(Utility.g_strConnectionString)
             ' Text is vertically centred in a 25-unit band, so each Y below is the top of a band
             ' whose text sits about 12.5 units lower.
             text_print_rect = New Drawing.RectangleF(x, y, 1000, 25)
@@ -112,12 +115,12 @@ Partial Class PR_1099_Print
             For k As Integer = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1
                 If Not ((C1FlexGrid1.Rows(k).Visible) AndAlso (C1FlexGrid1(k, 2))) Then Continue For
                 rowId = C1FlexGrid1(k, 1)
-                ' First() throws when no row matches, and any exception ends the whole loop in the
-                ' Catch, so later ticked records are not printed.
-                Dim Main_1099 As Object = db.Main_1099.Where(Function(u) u.Id.Equals(rowId)).First()
+                ' A record or employee that no longer exists is skipped, and later ticked records
+                ' are still printed.
+                Dim Main_1099 As Object = db.Main_1099.Where(Function(u) u.Id.Equals(rowId)).FirstOrDefault()
                 If Main_1099 Is Nothing Then Continue For
                 Dim empId As String = Main_1099.EmpID.ToString()
-                Dim PR_EmployeeInfo = db.PR_EmployeeInfo.Where(Function(u) u.Id.Equals(empId)).First()
+                Dim PR_EmployeeInfo = db.PR_EmployeeInfo.Where(Function(u) u.Id.Equals(empId)).FirstOrDefault()
                 If PR_EmployeeInfo IsNot Nothing Then
                     ' On a page break the rectangle is reset and, unless the selected form is the
                     ' one compared here, the form image is drawn again under the new slots.
@@ -283,6 +286,8 @@ Partial Class PR_1099_Print
             Next
         Catch ex As Exception
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(409526) & ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
+        Finally
+            If db IsNot Nothing Then db.Dispose()
         End Try
     End Sub
 
