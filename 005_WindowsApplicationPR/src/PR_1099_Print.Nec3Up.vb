@@ -44,9 +44,11 @@ Partial Friend Class PR_1099_Print
             Case 2021
                 img = My.Resources.f1099nec_3_21
         End Select
+        ' The document reads the image until Print_1099_Nec has saved it.
+        m_PrintResources.Add(img)
 
         ' This background serves the first record. Later records redraw it after NewPage.
-        C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+        If img IsNot Nothing Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
         rectClip = C1PdfDocument1.PageRectangle
         sf = New StringFormat
@@ -95,7 +97,7 @@ Partial Friend Class PR_1099_Print
                             II_rec = 0
                             C1PdfDocument1.NewPage()
                             rectClip = New RectangleF(x, y, 1000, 25)
-                            C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+                            If img IsNot Nothing Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                         End If
 
                         ' With II_rec at 0 this row sits at y + 17.
@@ -373,11 +375,11 @@ Partial Friend Class PR_1099_Print
                         rectClip.X = x + 45
                         rectClip.Y = y + 220 + (Above_start * 1)
                         C1PdfDocument1.DrawString(obj_employ.EmpID, MyFont, Brushes.Black, rectClip, sf)
-                    End If
 
-                    ' II_rec advances for every Main_1099 row found, even when no employee
-                    ' matched. The following record then starts a new page.
-                    II_rec += 1
+                        ' II_rec advances only for a record drawn, so a record with no matching
+                        ' employee leaves no page. The following record then starts a new page.
+                        II_rec += 1
+                    End If
                 End If
             Next
 
