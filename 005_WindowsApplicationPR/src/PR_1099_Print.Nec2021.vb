@@ -280,9 +280,9 @@ Partial Class PR_1099_Print
                     text_print_rect.Y = y + 220 + ((x_offset) * i)
                     ' EmpID shares the y + 220 band with the Box4 to Box6 row, at the left margin.
                     C1PdfDocument1.DrawString(PR_EmployeeInfo.EmpID, DataFont, Brushes.Black, text_print_rect, strFormat)
-                End If
 
-                i = i + 1
+                    i = i + 1
+                End If
             Next
         Catch ex As Exception
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(409526) & ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
