@@ -52,8 +52,11 @@ Partial Friend Class PR_1099_Print
 
         rectClip = C1PdfDocument1.PageRectangle
         sf = New StringFormat
+        ' The document reads the font and format until Print_1099_Nec has saved it.
+        m_PrintResources.AddRange(New IDisposable() {MyFont, sf})
 
         Dim SecurityManager As New MainSecurityManager()
+        Dim dbContext As MyDatabaseContext = Nothing
 
         Try
             Dim obj_1099 As Object
@@ -67,7 +70,7 @@ Partial Friend Class PR_1099_Print
             sf.Alignment = StringAlignment.Near
 
             ' One context serves every lookup in the run.
-            Dim dbContext As New MyDatabaseContext(g_strConnectionString)
+            dbContext = New MyDatabaseContext(g_strConnectionString)
             rectClip = New RectangleF(x, y, 1000, 25)
             ii_1099ID = 0
             For i = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1
@@ -387,6 +390,8 @@ Partial Friend Class PR_1099_Print
             ' Any exception ends the whole run at the current record. Pages drawn up to that point
             ' stay in the document.
             MsgBox("PrintForm : " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            If dbContext IsNot Nothing Then dbContext.Dispose()
         End Try
     End Sub
 End Class
