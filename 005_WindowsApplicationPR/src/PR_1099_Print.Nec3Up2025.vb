@@ -37,7 +37,10 @@ Partial Class PR_1099_Print
         Dim rect = C1PdfDocument1.PageRectangle
 
         Dim sf As New StringFormat()
+        ' The document reads the font and format until Print_1099_Nec has saved it.
+        m_PrintResources.AddRange(New IDisposable() {lf_font, sf})
         Dim sm As New MainSecurityManager
+        Dim dc As MyDatabaseContext = Nothing
         Try
             Dim checkid As Long
             sf.LineAlignment = StringAlignment.Center
@@ -45,7 +48,7 @@ Partial Class PR_1099_Print
             ' 17 puts the text's centre line at y + 29.5.
             sf.Alignment = StringAlignment.Near
 
-            Dim dc = New MyDatabaseContext(Utility.g_strConnectionString)
+            dc = New MyDatabaseContext(Utility.g_strConnectionString)
 
 
             ' All positions below are offsets from x and y, with each field drawn in a 1000 by
@@ -335,6 +338,8 @@ Partial Class PR_1099_Print
             ' Any failure stops the whole loop after a message. Pages already drawn stay in
             ' C1PdfDocument1.
             MsgBox("Error: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            If dc IsNot Nothing Then dc.Dispose()
         End Try
     End Sub
 
