@@ -56,6 +56,8 @@ Partial Friend Class PR_1099_Print
         End Select
         Dim rgn As RectangleF = C1PdfDocument1.PageRectangle
         Dim strFormat As New StringFormat
+        ' The document reads the font, format and image until Print_1099_Nec has saved it.
+        m_PrintResources.AddRange(New IDisposable() {fnt, strFormat, imgPayroll})
         Dim sm As New WELSANOR.MainSecurityManager
         Dim db As MyDatabaseContext = Nothing
         Try
@@ -341,7 +343,7 @@ Partial Friend Class PR_1099_Print
             ' failing one are not printed.
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(408500) & ex.Message, vbExclamation + vbOKOnly, g_MSGText)
         Finally
-            ' The font and the form image stay: the caller saves the document after this returns.
+            ' The font, format and form image are disposed by Print_1099_Nec after its Save.
             If db IsNot Nothing Then db.Dispose()
         End Try
 
