@@ -35,7 +35,7 @@ Friend Class PR_401KReport
 
             Try
                 strParameters = String.Empty
-                Dim PrintForm As New PR_ReportC1PrintDocument
+                Using PrintForm As New PR_ReportC1PrintDocument
                 g_ReportIndex = 71
 
                 strParameters = Me.c1DateEdit1.Text & Chr(9) & Me.C1DateEdit2.Text & Chr(9)
@@ -63,6 +63,7 @@ Friend Class PR_401KReport
                 Else
                     Return
                 End If
+                End Using
 
             Catch ex As Exception
                 MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
