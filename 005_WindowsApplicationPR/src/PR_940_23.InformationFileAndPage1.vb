@@ -32,6 +32,7 @@ Partial Class PR_940_23
         ' Mid is 1-based, so this reads the 13th character of g_strCustomerModules. A shorter
         ' string gives "" and the option stays off.
         Dim blnFileCheck As Boolean = IIf(Mid(g_strCustomerModules, 13, 1) = "Y", True, False)
+        Dim blnSaved As Boolean = False
         Try
             PrintPage_1()
             PrintPage_2()
@@ -41,6 +42,7 @@ Partial Class PR_940_23
             If Decimal.Parse(TextBox24.Text) > 0 Then PrintPage_4()
 
             C1PdfDocument1.Save(FileSave)
+            blnSaved = True
             StartAndWaitProcess(FileSave)
 
         Catch ex As Exception
@@ -51,10 +53,13 @@ Partial Class PR_940_23
             ' or failed, so nothing is left in the Form folder.
             If File.Exists(FileSave) Then My.Computer.FileSystem.DeleteFile(FileSave)
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
 
-            ' The EFW2 prompt sits in Finally, so it is offered even when building or saving the
-            ' PDF raised an error.
-            If blnFileCheck Then
+            ' The EFW2 prompt is offered only once the form has been drawn and saved whole.
+            If blnFileCheck AndAlso blnSaved Then
                 Dim MyMessageBox = New ErrorForm
                 MyMessageBox.g_blnFlagYes = True
                 MyMessageBox.g_strTextMSG = "Do you want to create File Information for EFW2 ?"
@@ -89,6 +94,7 @@ Partial Class PR_940_23
         objectWriterSetting.Indent = True
 
         sw = XmlWriter.Create(strTempStorage, objectWriterSetting)
+        Try
 
         With sw
             .WriteStartDocument()
@@ -299,6 +305,9 @@ Partial Class PR_940_23
             .WriteEndDocument()
             .Close()
         End With
+        Finally
+            sw.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -315,10 +324,10 @@ Partial Class PR_940_23
 
         rect = C1PdfDocument1.PageRectangle
 
-        ' Any exception on this page stops its drawing at that point and is dropped by the empty
-        ' Catch, so it never reaches the message box in ActPrint_Click.
+        ' Any exception on this page stops its drawing at that point and is passed on to
+        ' ActPrint_Click, which reports it and saves no partly drawn form.
+        Dim objImage As System.Drawing.Image = Nothing
         Try
-            Dim objImage As System.Drawing.Image = Nothing
             ' Only 2023 and 2024 have a page image; for any other year objImage stays Nothing.
             Select Case Val(g_Year)
                 Case 2024
@@ -502,8 +511,8 @@ Partial Class PR_940_23
             rect.Y = y + 704
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox27.Text, 2, False), f9, Brushes.Black, rect, sf)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {objImage, sf, f9, f7})
         End Try
     End Sub
 End Class
