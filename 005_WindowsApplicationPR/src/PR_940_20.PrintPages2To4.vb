@@ -11,6 +11,9 @@ Partial Class PR_940_20
     ''' </summary>
     Dim myTextBoxArray2() As TextBox
     Dim myTextBoxArray4() As TextBox
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     Friend WithEvents TextBox52 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox51 As System.Windows.Forms.TextBox
@@ -43,7 +46,7 @@ Partial Class PR_940_20
 
     ''' <summary>
     ''' Appends the second page. NewPage runs first, so the page exists even if a later step throws.
-    ''' The Catch is empty, so any exception ends this page's drawing without a message.
+    ''' Any exception ends this page's drawing and is passed on to ActPrint_Click, which reports it.
     ''' </summary>
     Private Sub PrintPage_2()
 
@@ -65,8 +68,8 @@ Partial Class PR_940_20
         myStringFormat = New StringFormat
 
 
+        Dim myImage As System.Drawing.Image = Nothing
         Try
-            Dim myImage As System.Drawing.Image = Nothing
 
 
             'Add a new page
@@ -222,7 +225,8 @@ Partial Class PR_940_20
 
 
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {myImage, myStringFormat, myFont1, myFont2})
         End Try
 
     End Sub
@@ -252,8 +256,8 @@ Partial Class PR_940_20
         myStringFormat = New StringFormat
 
 
+        Dim myImage As System.Drawing.Image = Nothing
         Try
-            Dim myImage As System.Drawing.Image = Nothing
 
             'Add a new page
             C1PdfDocument1.NewPage()
@@ -368,7 +372,8 @@ Partial Class PR_940_20
             myBounds.X = myLeftMargin + 460
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox236.Text, 2, False), myFont1, Brushes.Black, myBounds, myStringFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {myImage, myStringFormat, myFont1, myFont2})
         End Try
     End Sub
 
@@ -396,8 +401,8 @@ Partial Class PR_940_20
         myStringFormat = New StringFormat
 
 
+        Dim myImage As System.Drawing.Image = Nothing
         Try
-            Dim myImage As System.Drawing.Image = Nothing
 
             'Add a new page
             C1PdfDocument1.NewPage()
@@ -453,7 +458,8 @@ Partial Class PR_940_20
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox70.Text, 2, False), myFont1, Brushes.Black, myBounds, myStringFormat)
 
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {myImage, myStringFormat, myFont1, myFont2})
         End Try
     End Sub
 
