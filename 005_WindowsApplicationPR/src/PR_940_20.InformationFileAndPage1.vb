@@ -51,6 +51,7 @@ Partial Class PR_940_20
         blnDepartmentIsActive = IIf(Mid(g_strCustomerModules, 13, 1) = "7", True, False)
 
         Dim myErrorForm As ErrorForm
+        Dim blnSaved As Boolean = False
 
         Try
             ' The pages are drawn in this order, and that order sets the page order of the saved
@@ -67,6 +68,7 @@ Partial Class PR_940_20
             End If
 
             C1PdfDocument1.Save(strTempFile)
+            blnSaved = True
 
             ' The Finally block deletes this file as soon as this call returns, so the file must
             ' not be needed after that.
@@ -82,10 +84,14 @@ Partial Class PR_940_20
             End If
 
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
 
             ' The XML export is offered only for the licensed module set. It comes after the PDF
-            ' has been deleted, and it is offered even when printing failed.
-            If blnDepartmentIsActive Then
+            ' has been deleted, and only once the form has been drawn and saved whole.
+            If blnDepartmentIsActive AndAlso blnSaved Then
                 myErrorForm = New ErrorForm()
                 myErrorForm.g_blnFlagYes = True
                 myErrorForm.g_strTextMSG = eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(432072)
@@ -340,8 +346,8 @@ Partial Class PR_940_20
         Dim myRect As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
 
+        Dim myimg As Image = Nothing
         Try
-            Dim myimg As Image = Nothing
 
             ' Only 2021 and 2022 have form images. For any other year myimg stays Nothing, so
             ' adding a year needs a new resource and a new Case here.
@@ -543,8 +549,8 @@ Partial Class PR_940_20
             myRect.Y = y + 704
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox27.Text, 2, False), MyControlFont, Brushes.Black, myRect, sf)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {myimg, sf, MyControlFont, MyControlFont8})
         End Try
 
     End Sub
