@@ -126,6 +126,7 @@ Partial Class PR_940_20
         settings.Indent = True
 
         Dim w As XmlWriter = XmlWriter.Create(myFullFileName, settings)
+        Try
         '建立憑證檔頭
         With w
             .WriteStartDocument()
@@ -332,6 +333,9 @@ Partial Class PR_940_20
             ' any element left open.
             .Close()
         End With
+        Finally
+            w.Close()
+        End Try
     End Sub
 
     ''' <summary>
