@@ -166,14 +166,17 @@ Partial Friend Class PR_940_23
             RetrievePreparerInformation(myPreparerhashTable)
             TextBox36.Text = myPreparerhashTable(17)
             TextBox37.Text = myPreparerhashTable(18)
-            ' Unlike the company ZIP, this value has no length check first. More than five
-            ' characters runs past the five boxes and ends in the Catch, and the signer and
-            ' preparer fields below are then left unfilled.
+            ' Five characters or fewer go one per box. A longer value goes whole into the first
+            ' box, as PR_941_21 does, so the signer and preparer fields below are still filled.
             strZIP = myPreparerhashTable(19)
             strZIP = Trim(strZIP)
-            For idx As Integer = 0 To strZIP.Length - 1
-                myTextBoxArray4(idx).Text = CChar(strZIP(idx)).ToString()
-            Next idx
+            If strZIP.Length > myTextBoxArray4.Length Then
+                myTextBoxArray4(0).Text = strZIP
+            Else
+                For idx As Integer = 0 To strZIP.Length - 1
+                    myTextBoxArray4(idx).Text = CChar(strZIP(idx)).ToString()
+                Next idx
+            End If
             ' The signer fields come from company keys 12 to 14 or from preparer keys 20 to 22,
             ' depending on this setting.
             If g_blnDefaultUseCompanyPreparerInformationForSigner_Setup Then
