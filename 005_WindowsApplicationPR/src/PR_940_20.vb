@@ -172,10 +172,14 @@ Partial Friend Class PR_940_20
             Temp = hstprepare(19)
             Temp = Trim(Temp)
             ' Trim turns a missing value into an empty string, so the loop simply does nothing.
-            ' More than five characters throws into the Catch.
-            For step01 As Integer = 0 To Temp.Length - 1
-                myTextBoxArray4(step01).Text = Temp(step01).ToString
-            Next
+            ' A value longer than the five boxes goes whole into the first box, as PR_941_21 does.
+            If Temp.Length > myTextBoxArray4.Length Then
+                myTextBoxArray4(0).Text = Temp
+            Else
+                For step01 As Integer = 0 To Temp.Length - 1
+                    myTextBoxArray4(step01).Text = Temp(step01).ToString
+                Next
+            End If
 
 
             ' Signer fields come from the company record or the preparer record, depending on the
@@ -334,12 +338,11 @@ Partial Friend Class PR_940_20
                
                 myTextBoxArray7(4).Text = FormatNumber(Decimal.Add(Decimal.Add(Decimal.Add(Decimal.Parse(Me.myTextBoxArray7(0).Text), Decimal.Parse(Me.myTextBoxArray7(1).Text)), Decimal.Parse(Me.myTextBoxArray7(2).Text)), Decimal.Parse(Me.myTextBoxArray7(3).Text)), 2)
                 ' Each quarter is rounded on its own, and the credit reduction inside TextBox24 is
-                ' not spread over the quarters, so the quarterly sum can fall short of the total.
-                ' The shortfall goes into the fourth quarter. For example, a total of 500.40
-                ' against quarters of 100.10 each (400.40) makes the fourth quarter 200.10. A
-                ' quarterly sum above the total is left unchanged.
+                ' not spread over the quarters, so the quarterly sum can differ from the total.
+                ' Any difference goes into the fourth quarter. For example, a total of 500.40
+                ' against quarters of 100.10 each (400.40) makes the fourth quarter 200.10.
                 If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
-                    If Decimal.Parse(TextBox24.Text) > Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
+                    If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
                         Me.myTextBoxArray7(3).Text = FormatNumber(Decimal.Add(Decimal.Parse(Me.myTextBoxArray7(3).Text), Decimal.Subtract(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text))), 2)
 
                         Me.myTextBoxArray7(4).Text = TextBox24.Text
