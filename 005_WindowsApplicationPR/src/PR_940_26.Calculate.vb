@@ -112,12 +112,11 @@ Partial Friend Class PR_940_26
                     myTextBoxArray7(x).Text = FormatNumber(myDoubleMonthArray(x) * g_dblRateFUTA, 2)
                 Next
                 myTextBoxArray7(4).Text = FormatNumber(Decimal.Parse(myTextBoxArray7(0).Text) + Decimal.Parse(myTextBoxArray7(1).Text) + Decimal.Parse(myTextBoxArray7(2).Text) + Decimal.Parse(myTextBoxArray7(3).Text), 2)
-                ' Rounding each quarter can leave their sum short of the total. Any shortfall is
-                ' added to the fourth quarter so the quarters match the total. Example: total
-                ' 1,000.00 and quarters summing 990.00 put 10.00 more on quarter four. A sum above
-                ' the total is left unchanged.
+                ' Rounding each quarter can leave their sum off the total. Any difference goes to
+                ' the fourth quarter so the quarters match the total. Example: total 1,000.00 and
+                ' quarters summing 990.00 put 10.00 more on quarter four.
                 If Not Decimal.Parse(TextBox24.Text) = Decimal.Parse(myTextBoxArray7(4).Text) Then
-                    If Decimal.Parse(TextBox24.Text) > Decimal.Parse(myTextBoxArray7(4).Text) Then
+                    If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(myTextBoxArray7(4).Text) Then
                         myTextBoxArray7(3).Text = FormatNumber(Decimal.Parse(myTextBoxArray7(3).Text) + (Decimal.Parse(TextBox24.Text) - Decimal.Parse(myTextBoxArray7(4).Text)), 2)
                         myTextBoxArray7(4).Text = TextBox24.Text
                     End If
