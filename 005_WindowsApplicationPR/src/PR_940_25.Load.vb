@@ -209,11 +209,15 @@ Partial Friend Class PR_940_25
             'put zip code into textboxes.
             strTemp = CStr(aryTemp_Preparer(19))
             strTemp = Trim$(strTemp)
-            ' The ZIP boxes hold 5 characters. A longer value, such as a ZIP+4, would run past
-            ' myTextBoxArray4 and stop the fill-in at this point. An empty value fills nothing.
-            For i As Integer = 0 To strTemp.Length - 1
-                myTextBoxArray4(i).Text = strTemp.Chars(i).ToString()
-            Next i
+            ' The ZIP boxes hold 5 characters. A longer value, such as a ZIP+4, goes whole into the
+            ' first box, as PR_941_21 does. An empty value fills nothing.
+            If strTemp.Length > myTextBoxArray4.Length Then
+                myTextBoxArray4(0).Text = strTemp
+            Else
+                For i As Integer = 0 To strTemp.Length - 1
+                    myTextBoxArray4(i).Text = strTemp.Chars(i).ToString()
+                Next i
+            End If
 
             ' When the company preparer setting is on, the signer firm's name, EIN and phone come
             ' from the company record (indices 12 to 14). Otherwise they come from the preparer
