@@ -160,11 +160,15 @@ Partial Class PR_940_26
             FEIN = CStr(_htbPreparerInfo(19))
             FEIN = Trim(FEIN)
             ' Unlike the company FEIN, this value is trimmed but its hyphens are kept.
-            ' myTextBoxArray4 holds only five boxes, so a value longer than five characters throws
-            ' into the Catch.
-            For ArrayIndex As Integer = 0 To FEIN.Length - 1
-                myTextBoxArray4(ArrayIndex).Text = FEIN(ArrayIndex).ToString 'Print FEIN
-            Next
+            ' myTextBoxArray4 holds only five boxes, so a longer value goes whole into the first
+            ' box, as PR_941_21 does.
+            If FEIN.Length > myTextBoxArray4.Length Then
+                myTextBoxArray4(0).Text = FEIN
+            Else
+                For ArrayIndex As Integer = 0 To FEIN.Length - 1
+                    myTextBoxArray4(ArrayIndex).Text = FEIN(ArrayIndex).ToString 'Print FEIN
+                Next
+            End If
 
             ' When this is set, the signer comes from company keys 12 to 14. Otherwise it comes
             ' from preparer keys 20 to 22.
