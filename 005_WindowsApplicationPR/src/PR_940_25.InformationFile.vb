@@ -39,6 +39,7 @@ Partial Class PR_940_25
         ' The XML export is offered only when the 13th character of g_strCustomerModules is "1". A
         ' shorter string makes Mid return an empty string, so the flag is False.
         Dim flagEmail As Boolean = IIf(Mid(g_strCustomerModules, 13, 1) = "1", True, False)
+        Dim blnSaved As Boolean = False
 
         ' Pages 1 to 3 always print, and page 4 only when TextBox24 is above zero. Decimal.Parse
         ' throws on blank or non-numeric text, which lands in the Catch, so no PDF is saved.
@@ -57,6 +58,7 @@ Partial Class PR_940_25
             If (Decimal.Parse(TextBox24.Text) > 0) Then Call PrintPage_4()
 
             C1PdfDocument1.Save(strPDFFileName)
+            blnSaved = True
             StartAndWaitProcess(strPDFFileName)
 
         Catch exp As Exception
@@ -66,8 +68,12 @@ Partial Class PR_940_25
             ' failed.
             If File.Exists(strPDFFileName) Then My.Computer.FileSystem.DeleteFile(strPDFFileName)
             C1PdfDocument1.Clear()
-            ' The XML prompt is also in Finally, so it appears even after a print error.
-            If (flagEmail = True) Then
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
+            ' The XML prompt is offered only once the form has been drawn and saved whole.
+            If (flagEmail = True) AndAlso blnSaved Then
                 Dim ErrorMsg As New ErrorForm
                 ErrorMsg.g_blnFlagYes = True
                 ErrorMsg.g_strTextMSG = "Do you want to save as XML file (for uploading to IRS website) ?"
@@ -97,6 +103,7 @@ Partial Class PR_940_25
         Dim settings As New XmlWriterSettings
         settings.Indent = True
         Dim write As XmlWriter = XmlWriter.Create(fileXML, settings)
+        Try
 
         With write
             ' Write XML data.
@@ -281,6 +288,9 @@ Partial Class PR_940_25
             ' Close flushes the writer and releases the file.
             .Close()
         End With
+        Finally
+            write.Close()
+        End Try
     End Sub
 
 End Class

@@ -32,6 +32,10 @@ Partial Class PR_940_25
     Friend WithEvents TextBox29 As System.Windows.Forms.TextBox
     Friend WithEvents C1PictureBox1 As C1.Win.C1Input.C1PictureBox
 
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
+
     Private Sub PrintPage_1()
         ' Fonts
         Dim f As New Font(PayrollApp1, 11)
@@ -47,9 +51,9 @@ Partial Class PR_940_25
         Dim fmt As New StringFormat
         Dim sTextData As String = String.Empty
 
+        Dim image1 As System.Drawing.Image = Nothing
         Try
             ' Page 1
-            Dim image1 As System.Drawing.Image = Nothing
             ' Only year 2025 loads a form image. For any other value, or a non-numeric one where
             ' Val gives 0, image1 stays Nothing.
             Select Case Val(g_Year)
@@ -325,10 +329,10 @@ Partial Class PR_940_25
             rc1.Y = pageHeight + 684
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox27.Text, 2, False), f, Brushes.Black, rc1, fmt)
 
-        Catch ex As Exception
-            ' Any exception stops the rest of the page. Fields already drawn stay in the document,
-            ' and the message shows the exception text after the prefix.
-            MsgBox(PayrollApp35 & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            ' Any exception stops the rest of the page and is passed on to ActPrint_Click, which
+            ' reports it and saves no partly drawn form.
+            m_PrintResources.AddRange(New IDisposable() {image1, fmt, f, f8})
         End Try
     End Sub
 
@@ -345,9 +349,9 @@ Partial Class PR_940_25
         ' Setup string alignment
         Dim fmt As StringFormat = New StringFormat
 
+        Dim image2 As Drawing.Image = Nothing
         Try
             ' Page 2
-            Dim image2 As Drawing.Image = Nothing
             ' NewPage must run before the image and fields are drawn, so that page 2 goes onto its
             ' own page. PrintPage_1 adds no page and draws onto the current one, so it has to run
             ' first.
@@ -492,10 +496,10 @@ Partial Class PR_940_25
             rc1.Y = pageHeight + 215
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox35.Text, 2, False), f, Brushes.Black, rc1, fmt)
 
-        Catch ex As Exception
-            ' Any failure on page 2 stops drawing at that point. It is reported with its own
-            ' prefix, while page 1 stays as already drawn.
-            MsgBox(PayrollApp42 & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            ' Any failure on page 2 stops drawing at that point and is passed on to ActPrint_Click,
+            ' as on page 1.
+            m_PrintResources.AddRange(New IDisposable() {image2, fmt, f, f8})
         End Try
     End Sub
 
