@@ -29,10 +29,10 @@ Partial Friend Class PR_940_25
 
         RectF = C1PdfDocument1.PageRectangle
         Dim stf As New StringFormat
+        Dim img2 As Image = Nothing
         Try
-            Dim img2 As Image = Nothing
-            ' The page is added before any drawing. If a later step throws, the partly drawn page
-            ' stays in the document and the rest of it is skipped.
+            ' The page is added before any drawing. If a later step throws, the rest of it is
+            ' skipped and ActPrint_Click reports the error and saves no partly drawn form.
             C1PdfDocument1.NewPage()
 
             ' Only 2025 selects a background. A file in the payroll image folder takes priority
@@ -175,10 +175,8 @@ Partial Friend Class PR_940_25
             'Apply input string to be right aligned and format specific requirements
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox236.Text, 2, False), Font, Brushes.Black, RectF, stf)
 
-        Catch ex As Exception
-            ' Errors are only reported, not rethrown, so a caller cannot tell that this page
-            ' failed.
-            MsgBox("Printing Error : " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img2, stf, Font, FONT02})
         End Try
 
 
@@ -194,10 +192,10 @@ Partial Friend Class PR_940_25
 
         RectF = C1PdfDocument1.PageRectangle
         Dim stf As New StringFormat
+        Dim img2 As Image = Nothing
         Try
-            Dim img2 As Image = Nothing
-            ' The page is added before any drawing. If a later step throws, the partly drawn page
-            ' stays in the document.
+            ' The page is added before any drawing. If a later step throws, ActPrint_Click reports
+            ' it and saves no partly drawn form.
             C1PdfDocument1.NewPage()
 
             Select Case Val(g_Year)
@@ -257,8 +255,8 @@ Partial Friend Class PR_940_25
             'Apply input string to b set apart  and format specific requirements 
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox70.Text, 2, False), Font, Brushes.Black, RectF, stf)
 
-        Catch ex As Exception
-            MsgBox("Printing Error : " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img2, stf, Font, FONT02})
         End Try
 
 
