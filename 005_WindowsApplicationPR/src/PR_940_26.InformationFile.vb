@@ -17,6 +17,7 @@ Partial Class PR_940_26
         Dim myPDFFileName As String
         Dim myFolderPath As String
         Dim blnDNR As Boolean
+        Dim blnSaved As Boolean = False
 
         ' Clears pages left from a previous print, so the saved PDF holds only this run's pages.
         C1PdfDocument1.Clear()
@@ -42,6 +43,7 @@ Partial Class PR_940_26
             End If
 
             C1PdfDocument1.Save(myPDFFileName)
+            blnSaved = True
             ' The Finally block deletes the PDF, so this call must return only after the viewer is
             ' closed. Otherwise the file would be removed while still in use.
             StartAndWaitProcess(myPDFFileName)
@@ -53,9 +55,13 @@ Partial Class PR_940_26
                 My.Computer.FileSystem.DeleteFile((myPDFFileName))
             End If
             C1PdfDocument1.Clear()
-            ' This runs inside Finally, so the offer to write the XML file appears even when
-            ' printing failed.
-            If blnDNR = True Then
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
+            ' The offer to write the XML file comes only once the form has been drawn and saved
+            ' whole.
+            If blnDNR = True AndAlso blnSaved Then
                 Dim myFormSelection As New ErrorForm
                 myFormSelection.g_blnFlagYes = True
                 myFormSelection.g_strTextMSG = MSGFileE003
@@ -83,6 +89,7 @@ Partial Class PR_940_26
         xws.Indent = True
 
         Dim xw As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(myFolderPath, xws)
+        Try
 
         With xw
             .WriteStartDocument()
@@ -312,5 +319,8 @@ Partial Class PR_940_26
             ' be incomplete.
             .Close()
         End With
+        Finally
+            xw.Close()
+        End Try
     End Sub
 End Class

@@ -3,7 +3,7 @@ Partial Class PR_940_26
 
     ''' <summary>
     ''' PrintPage_1 reads indices 0 to 8, so this array needs at least 9 boxes. With fewer, the
-    ''' index error is caught and the rest of page one is not drawn.
+    ''' index error stops page one and is reported by ActPrint_Click.
     ''' </summary>
     Dim myTextBoxArray1() As TextBox
     ''' <summary>
@@ -11,6 +11,10 @@ Partial Class PR_940_26
     ''' of page two is not drawn.
     ''' </summary>
     Dim myTextBoxArray4() As TextBox
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     Friend WithEvents TextBox52 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox51 As System.Windows.Forms.TextBox
@@ -38,8 +42,8 @@ Partial Class PR_940_26
     ''' <summary>
     ''' Draws page one onto the PDF's current page and never calls NewPage, so it must run before
     ''' PrintPage_2. Every position is a fixed offset in PDF page units measured against the scanned
-    ''' background. Any exception stops drawing at that point, shows a message and is not rethrown,
-    ''' so the caller cannot tell that the page came out partly filled.
+    ''' background. Any exception stops drawing at that point and is passed on to ActPrint_Click,
+    ''' which reports it and saves no partly drawn form.
     ''' </summary>
     Private Sub PrintPage_1()
 
@@ -56,8 +60,8 @@ Partial Class PR_940_26
         Dim prStringFormat As New StringFormat
         Dim prString As String = String.Empty
 
+        Dim objImg As Image = Nothing
         Try
-            Dim objImg As Image = Nothing
             objImg = My.Resources._26_f940_1
 
             ' 用圖片設定來畫底圖
@@ -311,10 +315,8 @@ Partial Class PR_940_26
             prPrintRange.Y = pry + 684
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox27.Text, 2, False), prFont11, Brushes.Black, prPrintRange, prStringFormat)
 
-        Catch ex As Exception
-            ' The message carries only the exception text. The PDF keeps whatever was drawn before
-            ' the failure.
-            MsgBox("列印過程發生錯誤，請記下以下訊息再聯絡系統開發者：" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {objImg, prStringFormat, prFont11, prFont8})
         End Try
 
     End Sub
@@ -322,7 +324,7 @@ Partial Class PR_940_26
     ''' <summary>
     ''' Starts a new PDF page and draws page two on it, so it must run after PrintPage_1 has
     ''' finished. Each call adds one more page. Errors are handled the same way as on page one:
-    ''' drawing stops where it failed, a message is shown and nothing is rethrown.
+    ''' drawing stops where it failed and the error is passed on to ActPrint_Click.
     ''' </summary>
     Private Sub PrintPage_2()
 
@@ -336,12 +338,12 @@ Partial Class PR_940_26
         prAreaSize = Me.C1PdfDocument1.PageRectangle
         Dim prStringFormat As New StringFormat
 
+        Dim objImg As Image = Nothing
         Try
-            Dim objImg As Image = Nothing
             objImg = My.Resources._26_f940_2
 
             ' The new page is added only after the background resource has loaded. If loading
-            ' fails, the catch runs and no empty page is appended.
+            ' fails, no empty page is appended.
             Me.C1PdfDocument1.NewPage()
 
             ' 用圖片設定來畫底圖
@@ -479,10 +481,8 @@ Partial Class PR_940_26
             prPrintRange.Y = pry + 215
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox35.Text, 2, False), prFont11, Brushes.Black, prPrintRange, prStringFormat)
 
-        Catch ex As Exception
-            ' As on page one: the message shows the exception text, and the partial page stays in
-            ' the document.
-            MsgBox("列印過程發生錯誤，請記下以下訊息再聯絡系統開發者：" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {objImg, prStringFormat, prFont11, prFont8})
         End Try
 
     End Sub
