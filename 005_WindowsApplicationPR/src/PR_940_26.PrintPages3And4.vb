@@ -23,8 +23,8 @@ Partial Class PR_940_26
         Dim Y As Integer = 0
         Dim XYArea As RectangleF = C1PdfDocument1.PageRectangle
         Dim XYFormat As New StringFormat()
+        Dim redImageSource As Image = Nothing
         Try
-            Dim redImageSource As Image = Nothing
             redImageSource = My.Resources._26_f940_sa
             ' Each call appends a new page, so the template and every field below land on that
             ' page only.
@@ -134,10 +134,10 @@ Partial Class PR_940_26
             XYArea.X = X + 460
             C1PdfDocument1.DrawString(Module_StringFormat.ConvertPrintingAmount(TextBox236.Text, 2, False), fonte, System.Drawing.Brushes.Black, XYArea, XYFormat)
 
-        Catch ex As Exception
-            ' Any failure stops drawing part-way. The page added above stays in the document with
-            ' whatever was drawn before the error.
-            MsgBox("พบปัญหา : " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            ' Any failure stops drawing part-way and is passed on to ActPrint_Click, which reports
+            ' it and saves no partly drawn form.
+            m_PrintResources.AddRange(New IDisposable() {redImageSource, XYFormat, fonte, fontCmp})
         End Try
     End Sub
 
@@ -150,8 +150,8 @@ Partial Class PR_940_26
         Dim Y As Integer = 0
         Dim XYArea As RectangleF = C1PdfDocument1.PageRectangle
         Dim XYFormat As New StringFormat()
+        Dim redImageSource As Image = Nothing
         Try
-            Dim redImageSource As Image = Nothing
             redImageSource = My.Resources._25_f940_v
             C1PdfDocument1.NewPage()
             If C1PictureBox4.Bounds.Location.Y < 0 Then
@@ -185,8 +185,8 @@ Partial Class PR_940_26
             XYArea.Y = Y + 615
             XYArea.X = X + 450
             C1PdfDocument1.DrawString(Module_StringFormat.ConvertPrintingAmount(TextBox70.Text, 2, False), fonte, System.Drawing.Brushes.Black, XYArea, XYFormat)
-        Catch ex As Exception
-            MsgBox("พบปัญหา : " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {redImageSource, XYFormat, fonte, fontCmp})
         End Try
     End Sub
 
