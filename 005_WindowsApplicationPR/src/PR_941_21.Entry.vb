@@ -96,7 +96,7 @@ Partial Class PR_941_21
             TextBox240.Text = FormatNumber(ToDecimal(TextBox238.Text) - ToDecimal(TextBox239.Text), 2)
 
 
-            TextBox241.Text = IIf(ToDecimal(TextBox242.Text) > ToDecimal(TextBox239.Text), TextBox239.Text, TextBox242.Text)
+            TextBox241.Text = IIf(ToDecimal(TextBox237.Text) > ToDecimal(TextBox240.Text), TextBox240.Text, TextBox237.Text)
 
             TextBox242.Text = FormatNumber(ToDecimal(TextBox237.Text) - ToDecimal(TextBox241.Text), 2)
 
