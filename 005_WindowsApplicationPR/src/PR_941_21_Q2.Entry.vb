@@ -190,6 +190,7 @@ Partial Class PR_941_21_Q2
         strFileName = strPDFFilePath & "941_21_Q2.pdf"
 
         Dim blnCheckFlag As Boolean = IIf(Mid(g_strCustomerModules, 13, 1) = "1", True, False)
+        Dim blnPrinted As Boolean = False
 
         Try
 
@@ -208,6 +209,7 @@ Partial Class PR_941_21_Q2
             End If
 
             C1PdfDocument1.Save(strFileName)
+            blnPrinted = True
 
             ' This waits for the viewer to exit, so the delete below runs only after the PDF is
             ' closed.
@@ -221,8 +223,8 @@ Partial Class PR_941_21_Q2
 
             C1PdfDocument1.Clear()
 
-            ' This is in Finally, so the electronic-file offer appears even when printing failed.
-            If blnCheckFlag Then
+            ' The electronic-file offer appears only when the report was saved.
+            If blnCheckFlag AndAlso blnPrinted Then
                 Dim frm = New ErrorForm
                 frm.g_blnFlagYes = True
                 frm.g_strTextMSG = "本次報表已列印完畢" & vbCrLf & "是否需要輸出電子檔 ?"
