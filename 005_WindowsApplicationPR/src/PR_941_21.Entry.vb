@@ -286,6 +286,7 @@ Partial Class PR_941_21
         C1PdfDocument1.Clear()
         Dim strFileOutputPath As String
         Dim blnCheckCustomerType As Boolean
+        Dim blnPrinted As Boolean = False
         ' g_strDatabasePath must end with a path separator, since the file name is appended
         ' directly.
         strFileOutputPath = g_strDatabasePath & g_strMyCompanyID & "941form.pdf"
@@ -308,6 +309,7 @@ Partial Class PR_941_21
             End If
 
             C1PdfDocument1.Save(strFileOutputPath)
+            blnPrinted = True
             ' The Finally block deletes this file as soon as this call returns, so the PDF only
             ' exists while the call is running.
             StartAndWaitProcess(strFileOutputPath)
@@ -320,8 +322,8 @@ Partial Class PR_941_21
                 My.Computer.FileSystem.DeleteFile(strFileOutputPath)
             End If
             C1PdfDocument1.Clear()
-            ' This runs in Finally, so the filing prompt appears even when printing failed.
-            If blnCheckCustomerType = True Then
+            ' The filing prompt appears only when the report was saved.
+            If blnCheckCustomerType = True AndAlso blnPrinted Then
                 Dim objFlag As New ErrorForm
                 objFlag.g_blnFlagYes = True
                 objFlag.g_strTextMSG = "Do you want to create a file to send to the IRS?"
