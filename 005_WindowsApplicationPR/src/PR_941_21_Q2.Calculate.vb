@@ -171,7 +171,7 @@ Partial Class PR_941_21_Q2
                 ' month, otherwise the second, otherwise the first. The month total and that
                 ' month's last filled day box both take the same dblTemp.
                 If TextBox151.TextLength = 0 OrElse CDbl(FormatNumber(TextBox151.Text, 2)) <= 0 Then
-                    If CDbl(FormatNumber(TextBox119.Text, 2)) > 0 Then
+                    If TextBox119.TextLength > 0 AndAlso CDbl(FormatNumber(TextBox119.Text, 2)) > 0 Then
                         TextBox119.Text = FormatNumber(ToDecimal(TextBox119.Text) + dblTemp, 2)
                         ' VB Collections are 1-based, so this walks days 31 down to 1 and assumes
                         ' the month collection holds 31 day boxes. If none has text, only the
