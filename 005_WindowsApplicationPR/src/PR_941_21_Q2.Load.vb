@@ -182,10 +182,9 @@ Partial Class PR_941_21_Q2
                 strTemp_EIN = Trim(strTemp_EIN)
                 strTemp_EIN = Replace(strTemp_EIN, "-", "")
 
-                ' After dashes are removed the EIN must fit the nine boxes, e.g. "12-3456789"
-                ' gives nine digits, one per box. A longer value raises an index error, which the
-                ' Catch reports, and the fields after it stay unfilled.
-                For i = 0 To (strTemp_EIN.Length - 1)
+                ' After dashes are removed the EIN fills the nine boxes, e.g. "12-3456789" gives
+                ' nine digits, one per box. Characters past the ninth box are left out.
+                For i = 0 To Math.Min(strTemp_EIN.Length, myTextBoxArray1.Length) - 1
 
                     myTextBoxArray1(i).Text = strTemp_EIN(i).ToString()
                     myTextBoxArray2(i).Text = strTemp_EIN(i).ToString()
@@ -255,7 +254,7 @@ Partial Class PR_941_21_Q2
             ' A value longer than five characters is written whole into a single box. A shorter
             ' one is split one character per box.
             If tmpPTIN.Length > 5 Then
-                myTextBoxArray4(i).Text = tmpPTIN
+                myTextBoxArray4(0).Text = tmpPTIN
             Else
                 For i = 0 To (tmpPTIN.Length - 1)
 
