@@ -322,17 +322,26 @@ Partial Class PR_941_21
                 My.Computer.FileSystem.DeleteFile(strFileOutputPath)
             End If
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
             ' The filing prompt appears only when the report was saved.
             If blnCheckCustomerType = True AndAlso blnPrinted Then
-                Dim objFlag As New ErrorForm
+                Using objFlag As New ErrorForm
                 objFlag.g_blnFlagYes = True
                 objFlag.g_strTextMSG = "Do you want to create a file to send to the IRS?"
                 If objFlag.ShowDialog = DialogResult.Yes Then
                     Create941InformationFile(g_Year, g_Quarter)
                 End If
+                End Using
             End If
         End Try
     End Sub
+
+    ' The images, fonts and formats the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 #End Region
 

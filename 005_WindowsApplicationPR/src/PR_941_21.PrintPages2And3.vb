@@ -22,8 +22,8 @@ Partial Class PR_941_21
         rect = C1PdfDocument1.PageRectangle
         S_fmt = New StringFormat
 
+        Dim img As Image = Nothing
         Try
-            Dim img As Image = Nothing
 
             C1PdfDocument1.NewPage()
 
@@ -125,6 +125,8 @@ Partial Class PR_941_21
 
         Catch ex As Exception
 
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, fnt, F8})
         End Try
     End Sub
 
@@ -147,8 +149,8 @@ Partial Class PR_941_21
         rect = C1PdfDocument1.PageRectangle
         S_fmt = New StringFormat
 
+        Dim img As Image = Nothing
         Try
-            Dim img As Image = Nothing
 
             C1PdfDocument1.NewPage()
 
@@ -305,6 +307,8 @@ Partial Class PR_941_21
             C1PdfDocument1.DrawString(Module_StringFormat.ConvertPrintingAmount(TextBox208.Text, 2, True), fnt, Brushes.Black, rect, S_fmt)
         Catch ex As Exception
 
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, fnt, F8})
         End Try
     End Sub
 
