@@ -3,8 +3,8 @@ Partial Class PR_941_21
 
     ''' <summary>
     ''' Appends one page to C1PdfDocument1 and fills it from the page-two controls; the caller
-    ''' decides where this page falls in the document. Any exception stops drawing without being
-    ''' reported, and the page keeps whatever was drawn up to that point.
+    ''' decides where this page falls in the document. Any exception stops drawing and is reported
+    ''' by ActPrint_Click, which then saves no PDF.
     ''' </summary>
     Private Sub PrintPage_2()
         Dim fnt As New System.Drawing.Font(TextFontName, 11)
@@ -123,16 +123,14 @@ Partial Class PR_941_21
             rect.X = X + (TextBox28.Location.X * RectPercent)
             C1PdfDocument1.DrawString(Module_StringFormat.ConvertPrintingAmount(TextBox28.Text, 2, False), fnt, Brushes.Black, rect, S_fmt)
 
-        Catch ex As Exception
-
         Finally
-            m_PrintResources.AddRange(New IDisposable() {img, fnt, F8})
+            m_PrintResources.AddRange(New IDisposable() {img, fnt, F8, S_fmt})
         End Try
     End Sub
 
     ''' <summary>
     ''' Same scheme as PrintPage_2 for page three, using Panel2, C1PictureBox2 and the page-three
-    ''' scan; an exception likewise ends the page silently.
+    ''' scan; an exception likewise ends the page and is reported by ActPrint_Click.
     ''' </summary>
     Private Sub PrintPage_3()
         Dim fnt As New System.Drawing.Font(TextFontName, 11)
@@ -305,10 +303,8 @@ Partial Class PR_941_21
 
             rect.Y = y + (TextBox208.Location.Y * RectPercent8)
             C1PdfDocument1.DrawString(Module_StringFormat.ConvertPrintingAmount(TextBox208.Text, 2, True), fnt, Brushes.Black, rect, S_fmt)
-        Catch ex As Exception
-
         Finally
-            m_PrintResources.AddRange(New IDisposable() {img, fnt, F8})
+            m_PrintResources.AddRange(New IDisposable() {img, fnt, F8, S_fmt})
         End Try
     End Sub
 
