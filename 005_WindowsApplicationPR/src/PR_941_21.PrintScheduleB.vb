@@ -361,8 +361,8 @@ Partial Class PR_941_21
             ' The quarter total sits below the third block, at 715.
             rec.Y = y + 715
             Me.C1PdfDocument1.DrawString(Replace(Me.TextBox152.Text, "$", ""), fontL, Brushes.Black, rec, sf)
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, fontL, fontS, sf})
         End Try
 
     End Sub
