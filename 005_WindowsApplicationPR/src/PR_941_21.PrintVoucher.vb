@@ -18,10 +18,10 @@ Partial Friend Class PR_941_21
 
         rect = C1PdfDocument1.PageRectangle
         m_StringFormat = New StringFormat()
+        Dim PrintImage As Image = Nothing
         Try
 
 
-            Dim PrintImage As Image = Nothing
             C1PdfDocument1.NewPage()
             Dim bounds As Rectangle = C1PictureBox4.Bounds
             Dim p As Point = bounds.Location
@@ -69,7 +69,7 @@ Partial Friend Class PR_941_21
             rect.Y = m_H + 652
             C1PdfDocument1.DrawString(TextBox158.Text, mfont, Brushes.Black, rect, m_StringFormat)
 
-            rect.Y = m_H + 660
+            rect.Y = m_H + 666
             C1PdfDocument1.DrawString(TextBox157.Text, mfont, Brushes.Black, rect, m_StringFormat)
 
             rect.Y = m_H + 680
@@ -83,8 +83,8 @@ Partial Friend Class PR_941_21
             rect.X = m_W + 450
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), mfont, Brushes.Black, rect, m_StringFormat)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {PrintImage, mfont, mfont_Small, m_StringFormat})
         End Try
     End Sub
 End Class
