@@ -39,6 +39,7 @@ Partial Friend Class PR_941_21
         ctrlLeft = 72 / 100
         ctrlTop = 712 / 1000
 
+        Dim Workpicture6 As Image = Nothing
         Try
             ' With AutoScroll, child controls shift by the scroll offset. Resetting to the origin
             ' makes positions read from the panel match the unscrolled layout.
@@ -46,7 +47,6 @@ Partial Friend Class PR_941_21
                 Panel6.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim Workpicture6 As Image = Nothing
 
             '2021
             If g_Year = 2021 Then
@@ -70,6 +70,10 @@ Partial Friend Class PR_941_21
                 C1PdfDocument1.DrawString(Replace(Worksheet_1(i).ValueTag.ToString, vbCr, ""), FontNormal, Brushes.Black, Rectangle, Format)
             Next i
         Catch ex As Exception
+            ' The boxes in Worksheet_1 are TextBoxes, which have no Vonaltav or Vonalhossz, so the
+            ' loop above fails at its first box; the worksheet image stays and the print goes on.
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {Workpicture6, FontNormal, FontAmount, Format})
         End Try
     End Sub
 
@@ -94,8 +98,8 @@ Partial Friend Class PR_941_21
         ctrlLeft = 725 / 1000
         ctrlTop = 713 / 1000
 
+        Dim Workpicture1 As Image = Nothing
         Try
-            Dim Workpicture1 As Image = Nothing
             ' NewPage comes before any drawing, so the form always starts on a fresh page after
             ' existing content.
             C1PdfDocument1.NewPage()
@@ -305,7 +309,8 @@ Partial Friend Class PR_941_21
 
             Rectangle.Y = startY + TextBox194.Location.Y * ctrlTop
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox194.Text, 2, True), FontNormal, Brushes.Black, Rectangle, Format)
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {Workpicture1, FontNormal, FontAmount, Format})
         End Try
     End Sub
 
