@@ -222,17 +222,26 @@ Partial Class PR_941_21_Q2
             If System.IO.File.Exists(strFileName) Then My.Computer.FileSystem.DeleteFile(strFileName)
 
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
 
             ' The electronic-file offer appears only when the report was saved.
             If blnCheckFlag AndAlso blnPrinted Then
-                Dim frm = New ErrorForm
+                Using frm As New ErrorForm
                 frm.g_blnFlagYes = True
                 frm.g_strTextMSG = "本次報表已列印完畢" & vbCrLf & "是否需要輸出電子檔 ?"
                 If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
                     Create941InformationFile(g_Year, g_Quarter)
                 End If
+                End Using
             End If
         End Try
 
     End Sub
+
+    ' The images, fonts and formats the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 End Class

@@ -56,10 +56,10 @@ Partial Class PR_941_21_Q2
         BoxWidth = 0.725D
         BoxHeight = 0.713D
 
-        ' Any exception stops drawing the remaining fields without a message. The page keeps
-        ' whatever was drawn before the failure.
+        ' Any exception stops drawing the remaining fields and is reported by ActPrint_Click,
+        ' which then saves no PDF.
+        Dim myImage As System.Drawing.Image = Nothing
         Try
-            Dim myImage As System.Drawing.Image = Nothing
 
             ' The picture box's position is read before any scroll reset. A negative Y means the
             ' panel is scrolled down.
@@ -329,8 +329,8 @@ Partial Class PR_941_21_Q2
             'end column2
             '********second page *********************************
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {myImage, font, font_bold, LeftTop})
         End Try
     End Sub
 
