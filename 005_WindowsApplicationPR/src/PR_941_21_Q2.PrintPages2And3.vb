@@ -25,8 +25,8 @@ Partial Class PR_941_21_Q2
         Dim _Rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim _StringFormat As New StringFormat
 
+        Dim _Image As Image = Nothing
         Try
-            Dim _Image As Image = Nothing
             C1PdfDocument1.NewPage()
 
             ' A negative Y on the picture box means the panel is scrolled. The scroll is reset
@@ -164,8 +164,8 @@ Partial Class PR_941_21_Q2
             _Rect.X = TopCenter + (TextBox28.Location.X * _x2Factor)
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox28.Text, 2, False), afont, Brushes.Black, _Rect, _StringFormat)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {_Image, afont, afont1, _StringFormat})
         End Try
 
     End Sub
@@ -189,8 +189,8 @@ Partial Class PR_941_21_Q2
         Dim _Rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim _StringFormat As New StringFormat
 
+        Dim _Image As Image = Nothing
         Try
-            Dim _Image As Image = Nothing
             C1PdfDocument1.NewPage()
 
             ' The scroll is reset for the same reason as on page two, using this page's own panel
@@ -362,8 +362,8 @@ Partial Class PR_941_21_Q2
 
             _Rect.Y = HdrTopLeft + (TextBox208.Location.Y * _y2Factor)
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox208.Text, 2, True), afont, Brushes.Black, _Rect, _StringFormat)
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {_Image, afont, afont1, _StringFormat})
         End Try
 
     End Sub
