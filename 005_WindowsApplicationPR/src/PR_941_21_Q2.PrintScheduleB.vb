@@ -33,8 +33,8 @@ Partial Class PR_941_21_Q2
         iY = 0
         r = C1PdfDocument1.PageRectangle
         sf = New StringFormat
+        Dim img As Image = Nothing
         Try
-            Dim img As Image = Nothing
             'Draw Cover
             C1PdfDocument1.NewPage()
             ' The panel's scroll is reset only when the picture box has moved above the panel's
@@ -449,7 +449,8 @@ Partial Class PR_941_21_Q2
             r.Y = iY + 715
             C1PdfDocument1.DrawString(Replace(TextBox152.Text, ",", ""), f1, Brushes.Black, r, sf)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, f1, f2, sf})
         End Try
 
     End Sub
