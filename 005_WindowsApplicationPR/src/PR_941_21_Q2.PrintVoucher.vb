@@ -31,9 +31,9 @@ Partial Friend Class PR_941_21_Q2
         Dim rec As RectangleF = C1PdfDocument1.PageRectangle
         Dim format As New StringFormat
 
-        ' Any exception ends the drawing silently, so the new page may be left partly filled.
+        ' Any exception ends the drawing and is reported by ActPrint_Click, which then saves no PDF.
+        Dim img As Image = Nothing
         Try
-            Dim img As Image = Nothing
             Dim destRect As Rectangle
             Dim LineSpacing As Single = 20
             Dim LineSpacing_Narrow As Single = 15
@@ -116,7 +116,7 @@ Partial Friend Class PR_941_21_Q2
             C1PdfDocument1.DrawString(TextBox159.Text, Font_Header, Brushes.Black, rec, format)
             rec.Y = ModuleTitle_Y + 652
             C1PdfDocument1.DrawString(TextBox158.Text, Font_Header, Brushes.Black, rec, format)
-            rec.Y = ModuleTitle_Y + 660
+            rec.Y = ModuleTitle_Y + 666
             C1PdfDocument1.DrawString(TextBox157.Text, Font_Header, Brushes.Black, rec, format)
             rec.Y = ModuleTitle_Y + 680
             ' The three ID parts are joined in the order 156, 155, 154, so "A", "B", "C" prints
@@ -135,8 +135,8 @@ Partial Friend Class PR_941_21_Q2
             C1PdfDocument1.DrawString(Module_StringFormat.ConvertPrintingAmount(TextBox153.Text, 2, False), Font_Header, Brushes.Black, rec, format)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, Font_Header, Font_Header_Narrow, Font_Office_Header, Font_Office_Header_Narrow, Font_Office_Info, format})
         End Try
     End Sub
 End Class
