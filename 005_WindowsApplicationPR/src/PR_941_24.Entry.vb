@@ -214,12 +214,13 @@ Partial Class PR_941_24
             ' The 13th character of g_strCustomerModules being "1" turns on the electronic filing
             ' prompt, which comes before the PDF pages are built.
             If Microsoft.VisualBasic.Mid(g_strCustomerModules, 13, 1) = "1" Then
-                Dim ErrorPage As New ErrorForm
+                Using ErrorPage As New ErrorForm
                 ErrorPage.g_blnFlagYes = True
                 ErrorPage.g_strTextMSG = "Do you want to Create 941 data information for electronic filing -  SSA ?"
                 If ErrorPage.ShowDialog() = System.Windows.Forms.DialogResult.Yes Then
                     Call Create941InformationFile(g_Year, g_Quarter)
                 End If
+                End Using
             End If
 
             Call PrintPage_1()
