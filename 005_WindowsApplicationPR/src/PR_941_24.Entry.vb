@@ -242,6 +242,14 @@ Partial Class PR_941_24
                 My.Computer.FileSystem.DeleteFile(m_strOutputFile)
             End If
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 End Class

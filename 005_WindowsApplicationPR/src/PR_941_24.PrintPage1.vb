@@ -39,6 +39,7 @@ Partial Friend Class PR_941_24
         Dim X As Decimal = 725 / 1000
         Dim Y As Decimal = 713 / 1000
 
+        Dim pic As System.Drawing.Image = Nothing
         Try
 
             ' Control locations move with the panel's scroll offset, so a scrolled-down form would
@@ -49,7 +50,6 @@ Partial Friend Class PR_941_24
                 Panel1.AutoScrollPosition = New Point(0, 0)
             End If
             'Pages--------------------------------------------------------------------------------------------------------------------------------
-            Dim pic As System.Drawing.Image = Nothing
             ' Offset from 2024: 0 selects the built-in 2024 page, 1 the 2025 page. Any other year
             ' matches no case.
             Select Case g_Year - 2024
@@ -285,8 +285,8 @@ Partial Friend Class PR_941_24
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox27.Text, 2, False), font, Brushes.Black, Rect, F)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {pic, font, font1, F})
         End Try
 
 
