@@ -378,7 +378,6 @@ Partial Class PR_941_24
             bounds.Y = ypos + 715
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox152.Text, 2, False), MyFont, Brushes.Black, bounds, fm)
 
-        Catch ex As Exception
         Finally
             m_PrintResources.AddRange(New IDisposable() {img, MyFont, myFont1, fm})
         End Try
