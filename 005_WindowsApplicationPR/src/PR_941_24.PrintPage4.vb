@@ -131,8 +131,8 @@ Partial Friend Class PR_941_24
             oRect.X = X + 450
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox153.Text, 2, False), oFont_11, Drawing.Brushes.Black, oRect, strFormat)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.Add(oImage)
         End Try
 
     End Sub
