@@ -115,7 +115,7 @@ Partial Friend Class PR_941_24
             Me.C1PdfDocument1.DrawString(Me.TextBox158.Text, oFont_11, Drawing.Brushes.Black, oRect, strFormat)
 
             '' Email
-            oRect.Y = Y + 660
+            oRect.Y = Y + 666
             Me.C1PdfDocument1.DrawString(Me.TextBox157.Text, oFont_11, Drawing.Brushes.Black, oRect, strFormat)
 
             '' Contact Person, Dept, Phone Number, Ext.
@@ -132,7 +132,7 @@ Partial Friend Class PR_941_24
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox153.Text, 2, False), oFont_11, Drawing.Brushes.Black, oRect, strFormat)
 
         Finally
-            m_PrintResources.Add(oImage)
+            m_PrintResources.AddRange(New IDisposable() {oImage, oFont_11, oFont_8, strFormat})
         End Try
 
     End Sub
