@@ -45,7 +45,9 @@ Partial Class PR_941_24
         Dim F As New StringFormat With {.LineAlignment = StringAlignment.Center, .Alignment = StringAlignment.Near}
         Panel2.AutoScrollPosition = New Point(0, 0)
         C1PdfDocument1.NewPage()
-        C1PdfDocument1.DrawImage(If(g_Year > 2024, My.Resources.f941_2_25, My.Resources.f941_2_24), C1PdfDocument1.PageRectangle)
+        Dim pic As Image = If(g_Year > 2024, My.Resources.f941_2_25, My.Resources.f941_2_24)
+        m_PrintResources.AddRange(New IDisposable() {pic, font, F})
+        C1PdfDocument1.DrawImage(pic, C1PdfDocument1.PageRectangle)
         For Each ctl As Control In Panel2.Controls
             Dim text As String = Nothing
             If TypeOf ctl Is TextBox Then
