@@ -32,7 +32,7 @@ Partial Friend Class PR_941_26
     ''' <summary>
     ''' Adds one PDF page and fills it from the form. The form image goes first, then each field is
     ''' placed at its on-screen position scaled to the page. Any exception ends the drawing early
-    ''' with no message, but the page added by NewPage stays in the document.
+    ''' and is passed on to ActPrint_Click, which reports it and saves no partly drawn form.
     ''' </summary>
     Private Sub PrintPage_2()
         '20140121 
@@ -59,14 +59,12 @@ Partial Friend Class PR_941_26
                 Me.Panel2.AutoScrollPosition = New Point(0, 0)
             End If
 
-            ' The page exists from here on. An error in any later step still leaves this page in
-            ' the PDF, holding whatever was drawn before the error.
+            ' The page exists from here on.
             Me.C1PdfDocument1.NewPage()
 
 
             ' Only 2026 and 2027 choose an image. Any other year leaves imageSignature3 as
-            ' Nothing. Image.FromFile throws if the file is missing, which skips straight to the
-            ' empty Catch.
+            ' Nothing. Image.FromFile throws if the file is missing, which ends the page there.
             Select Case Utility.g_Year
                 Case 2026   '20140128
                     imageSignature3 = Image.FromFile(Utility.g_strPayrollImagePath & "PR_D_2013_922_p2.png")
@@ -270,8 +268,6 @@ Partial Friend Class PR_941_26
             rectF1.Y = intAdd_Y1 + (decFontHeight * Me.TextBox34.Location.Y)
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox34.Text, 2, False), fntDynamic_Small_Ver1, Brushes.Black, rectF1, objStringFormat)
 
-
-        Catch ex As Exception
 
         Finally
             m_PrintResources.AddRange(New IDisposable() {imageSignature3, objStringFormat, fntDynamic_Small, fntDynamic_Small_Ver1})
