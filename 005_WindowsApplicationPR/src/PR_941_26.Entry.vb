@@ -253,13 +253,14 @@ Partial Class PR_941_26
             ' Mid is 1-based and returns an empty string when the module string is shorter than 13
             ' characters, so then no prompt appears.
             If Mid(g_strCustomerModules, 13, 1) = "4" Then 'EFW2
-                Dim frmError As New ErrorForm
+                Using frmError As New ErrorForm
 
                 frmError.g_blnFlagYes = True
                 frmError.g_strTextMSG = "Do you want to update the Information files for yourself and the company you are currently using?"
                 If frmError.ShowDialog = System.Windows.Forms.DialogResult.Yes Then
                     Call Create941InformationFile(CStr(g_Year), CStr(g_Quarter))
                 End If
+                End Using
             End If
 
             'Page 1 and Page 2 are about the company for each employee
