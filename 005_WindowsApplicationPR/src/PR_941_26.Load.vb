@@ -274,11 +274,10 @@ Partial Class PR_941_26
             ' --------------------
             For Each itemUs In p6
                 ' ComboBox1 must already hold the depositor list, so GetListDepositors has to run
-                ' before this; an index outside its items throws ArgumentOutOfRangeException. If
-                ' the lookup finds no value, CInt of Nothing gives 0 and the first option is
-                ' selected. Every pass of the loop assigns the same first value, so with several
-                ' header elements the first one wins.
-                ComboBox1.SelectedIndex = CInt(p6.Elements("p0" & xmlDepositorVal2017).Select(Function(x) x.Value).FirstOrDefault())
+                ' before this; an index outside its items throws ArgumentOutOfRangeException. Every
+                ' pass of the loop assigns the same first value, so with several header elements
+                ' the first one wins.
+                ComboBox1.SelectedIndex = CInt(p6.Select(Function(x) x.Value).FirstOrDefault())
             Next
             ' --------------------
 
