@@ -61,7 +61,7 @@ Partial Friend Class PR_943_25
                 End If
 
                 For IndexobjectY = 0 To searchReturn.Count - 1 Step 1
-                    intAge = Integer.Parse(searchReturn.Item(IndexobjectY).Id)
+                    intAge = Integer.Parse(searchReturn.Item(IndexobjectY).EmployeeFederalMaritalStatus)
                     If (searchReturn.Item(IndexobjectY).PayType) Then
 
                         If (searchReturn.Item(IndexobjectY).EFICA) Then
