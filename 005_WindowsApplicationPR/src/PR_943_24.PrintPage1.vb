@@ -42,9 +42,17 @@ Partial Friend Class PR_943_24
                 My.Computer.FileSystem.DeleteFile(NewDocument)
             End If
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
 
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     ''' <summary>
     ''' Draws page 1. The scanned form goes down first as the background, then each field is drawn
@@ -63,6 +71,7 @@ Partial Friend Class PR_943_24
         ' X=400, Y=500 prints at X=290, Y=356.5.
         Dim xw As Decimal = 0.725D
         Dim xp As Decimal = 0.713D
+        Dim img As Image = Nothing
 
         Try
             Dim rect As Rectangle = C1PictureBox1.Bounds
@@ -74,7 +83,6 @@ Partial Friend Class PR_943_24
                 Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim img As Image = Nothing
             ' A background exists only for 2024. For any other year img stays Nothing.
             Select Case g_Year
                 Case 2024 : img = My.Resources._24_f943_1
@@ -343,8 +351,8 @@ Partial Friend Class PR_943_24
             ' Prints on TextBox44's line, at TextBox46's X.
             C1PdfDocument1.DrawString(TextBox46.Text, Font1, Drawing.Brushes.Black, rtf1, stringFormat)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, Font1, Font2, stringFormat})
         End Try
     End Sub
 
