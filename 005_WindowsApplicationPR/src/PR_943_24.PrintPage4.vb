@@ -49,6 +49,7 @@ Partial Class PR_943_24
             End If
 
             C1PdfDocument1.DrawImage(oImage, C1PdfDocument1.PageRectangle)
+            m_PrintResources.Add(oImage)
 
             format1.LineAlignment = StringAlignment.Center
             format1.Alignment = StringAlignment.Near
