@@ -12,7 +12,7 @@ Partial Class PR_943_24
     ''' <summary>
     ''' Adds one PDF page for July to December: the form image, then each month's daily amounts,
     ''' then the month totals, then the TextBox440 total. An exception ends the page at that point
-    ''' and shows no message.
+    ''' and ActPrint_Click reports it.
     ''' </summary>
     Private Sub PrintPage_4()
 
@@ -49,7 +49,6 @@ Partial Class PR_943_24
             End If
 
             C1PdfDocument1.DrawImage(oImage, C1PdfDocument1.PageRectangle)
-            m_PrintResources.Add(oImage)
 
             format1.LineAlignment = StringAlignment.Center
             format1.Alignment = StringAlignment.Near
@@ -179,8 +178,8 @@ Partial Class PR_943_24
             C1PdfDocument1.DrawString(Replace(TextBox440.Text, "'", ""), font, Brushes.Black, rectF1, format1)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {oImage, font, SmallFont, format1})
         End Try
     End Sub
 
