@@ -16,14 +16,14 @@ Partial Friend Class PR_943_24
         Adt_Cnt_A = 0.725D
         Cha_Cnt_A = 0.713D
 
-        ' Any exception ends the page's drawing and is discarded, leaving the page already added.
+        ' Any exception ends the page's drawing and is reported by ActPrint_Click.
+        Dim p As Image = Nothing
         Try
             Dim rect As Rectangle = C1PictureBox4.Bounds
             ' A negative Y means Panel4 is scrolled. This returns it to the top.
             If rect.Location.Y < 0 Then
                 Panel4.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim p As Image = Nothing
             C1PdfDocument1.NewPage()
             Select Case Utility.g_Year
                 Case 2024
@@ -54,8 +54,8 @@ Partial Friend Class PR_943_24
             Rect_1.Y = Y + 620
             Rect_1.X = X + 452
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), Ft_11, Brushes.Black, Rect_1, sf_3)
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {p, Ft_11, Ft_8, sf_3})
         End Try
 
 
@@ -71,14 +71,14 @@ Partial Friend Class PR_943_24
         Adt_Cnt_A = 0.725D
         Cha_Cnt_A = 0.713D
 
-        ' Any exception stops drawing for this page and is discarded. Fields after the failing
-        ' call are left off, but the page already added by NewPage stays in the document.
+        ' Any exception stops drawing for this page and is reported by ActPrint_Click, which
+        ' saves no document then.
+        Dim p As Image = Nothing
         Try
             Dim rect As Rectangle = C1PictureBox5.Bounds
             If rect.Location.Y < 0 Then
                 Panel5.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim p As Image = Nothing
             ' Each method appends its own page, so the order of the two calls sets the page order.
             C1PdfDocument1.NewPage()
             ' Only 2024 has a background image. For any other year p stays Nothing.
@@ -216,8 +216,8 @@ Partial Friend Class PR_943_24
             Rect_1.X = X + 468
             C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Text, "Total", ""), Ft_11, Brushes.Black, Rect_1, sf_3)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {p, Ft_11, Ft_8, sf_3})
         End Try
 
 
