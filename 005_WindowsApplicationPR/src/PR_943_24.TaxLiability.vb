@@ -52,11 +52,11 @@ Partial Class PR_943_24
                         dblTotalWagesToMedTax = dblTotalWagesToMedTax + Val(dblWagesA(n, i))
                         dblTotalWagesToAddHiMedTax = dblTotalWagesToAddHiMedTax + Val(dblTaxableWages(n, i))
 
-                        dblTaxLiabForMonth = Val(Format$(dblWagesR(n, i) * g_dblRateEmployeeSS)) + _
-                                             Val(Format$(dblWagesM(n, i) * g_dblRateEmployeeSS)) + _
-                                             Val(Format$(dblWagesS(n, i) * g_dblRateEmployeeMed)) + _
-                                             Val(Format$(dblWagesA(n, i) * g_dblRateEmployeeMed)) + _
-                                             Val(Format$(dblTaxableWages(n, i) * g_dblRateAddHiMed))
+                        dblTaxLiabForMonth = dblWagesR(n, i) * g_dblRateEmployeeSS + _
+                                             dblWagesM(n, i) * g_dblRateEmployeeSS + _
+                                             dblWagesS(n, i) * g_dblRateEmployeeMed + _
+                                             dblWagesA(n, i) * g_dblRateEmployeeMed + _
+                                             dblTaxableWages(n, i) * g_dblRateAddHiMed
 
                         ' Withholding is fetched for a single day, since the first and last dates
                         ' are the same.
@@ -115,6 +115,7 @@ Partial Class PR_943_24
             End If
             TextBox440.Text = FormatNumber(dblTotalAdjToTaxLiabForQtr, 2)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
