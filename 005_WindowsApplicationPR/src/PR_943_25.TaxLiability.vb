@@ -55,11 +55,11 @@ Partial Class PR_943_25
                         dblTotalWagesToAddHiMedTax = dblTotalWagesToAddHiMedTax + Val(arrWagesToAddHiMedTax(intMonth, intDays))
 
                         'SS partial
-                        dblTaxToSS = (Val(Format(CDec(arrWagesToTax(intMonth, intDays)) * g_dblRateEmployeeSS, "#0.00")) + _
-                                    Val(Format(CDec(arrWagesToSSTax(intMonth, intDays)) * g_dblRateEmployeeSS, "#0.00")) + _
-                                    Val(Format(CDec(arrWagesToEIC(intMonth, intDays)) * g_dblRateEmployeeMed, "#0.00")) + _
-                                    Val(Format(CDec(arrWagesToMedTax(intMonth, intDays)) * g_dblRateEmployeeMed, "#0.00")) + _
-                                    Val(Format(CDec(arrWagesToAddHiMedTax(intMonth, intDays)) * g_dblRateAddHiMed, "#0.00")))
+                        dblTaxToSS = (Math.Round(CDec(arrWagesToTax(intMonth, intDays)) * g_dblRateEmployeeSS, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(CDec(arrWagesToSSTax(intMonth, intDays)) * g_dblRateEmployeeSS, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(CDec(arrWagesToEIC(intMonth, intDays)) * g_dblRateEmployeeMed, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(CDec(arrWagesToMedTax(intMonth, intDays)) * g_dblRateEmployeeMed, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(CDec(arrWagesToAddHiMedTax(intMonth, intDays)) * g_dblRateAddHiMed, 2, MidpointRounding.AwayFromZero))
 
 
                         ' Each part of dblTaxToSS was rounded to cents before summing, so the day
@@ -132,7 +132,7 @@ Partial Class PR_943_25
             TextBox440.Text = FormatNumber(dblTotalApply, 2)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
 
