@@ -37,8 +37,16 @@ Partial Friend Class PR_943_25
             ' file is left on disk.
             If File.Exists(nDestFile) Then My.Computer.FileSystem.DeleteFile(nDestFile)
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 #End Region
 

@@ -22,6 +22,7 @@ Partial Friend Class PR_943_25
         Dim StepX As Decimal = 725 / 1000
         Dim StepY As Decimal = 713 / 1000
         Dim charLayout As String = String.Empty
+        Dim _imageToDraw As Image = Nothing
 
         Try
 
@@ -29,8 +30,6 @@ Partial Friend Class PR_943_25
             ' the origin first makes every Location below relative to the top of the form image;
             ' otherwise the whole printout would be offset by the scroll amount.
             If C1PictureBox1.Bounds.Location.Y < 0 Then Panel1.AutoScrollPosition = New Point(0, 0)
-
-            Dim _imageToDraw As Image = Nothing
 
             ' Only the two listed tax years pick a background. The later year comes from an
             ' embedded resource and the earlier one from a file under g_strPayrollImagePath. For
@@ -258,8 +257,8 @@ Partial Friend Class PR_943_25
             End If
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {_imageToDraw, _fontHeader, _fontDetail, _stringformat})
         End Try
 
     End Sub
