@@ -49,8 +49,9 @@ Partial Class PR_943_25
         Dim singleWidth1 As Decimal = 0.725D
         Dim singleHeight1 As Decimal = 0.713D
 
-        ' Any exception inside this block is swallowed. Drawing stops at the failing field, and
-        ' the page is left only partly filled with no message.
+        ' Any exception inside this block ends drawing at the failing field and is reported by
+        ' ActPrint_Click, which then saves no document.
+        Dim image1 As Image = Nothing
         Try
             ' When the panel is scrolled, the Location values of its children shift by the scroll
             ' amount. Resetting the scroll to the top makes every position read below match the
@@ -58,7 +59,6 @@ Partial Class PR_943_25
             If C1PictureBox2.Bounds.Location.Y < 0 Then
                 Panel2.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim image1 As Image = Nothing
 
 
             C1PdfDocument1.NewPage()
@@ -242,7 +242,8 @@ Partial Class PR_943_25
                 PrintRectangleF.X = x + (CheckBox8.Location.X * singleWidth1) + 3
                 C1PdfDocument1.DrawString("☞", Font, Brushes.Black, PrintRectangleF, stringFormat)
             End If
-        Catch ex As Exception
+        Finally
+            m_PrintResources.Add(image1)
         End Try
     End Sub
     ''' <summary>
@@ -261,12 +262,12 @@ Partial Class PR_943_25
 
         Dim singleWidth1 As Decimal = 0.725D
         Dim singleHeight1 As Decimal = 0.713D
+        Dim image4 As Image = Nothing
 
         Try
             If C1PictureBox4.Bounds.Location.Y < 0 Then
                 Panel4.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim image4 As Image = Nothing
 
 
             C1PdfDocument1.NewPage()
@@ -316,7 +317,8 @@ Partial Class PR_943_25
             PrintRectangleF.X = x + 452
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), Font, Brushes.Black, PrintRectangleF, stringFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.Add(image4)
         End Try
     End Sub
 End Class
