@@ -243,7 +243,7 @@ Partial Class PR_943_25
                 C1PdfDocument1.DrawString("☞", Font, Brushes.Black, PrintRectangleF, stringFormat)
             End If
         Finally
-            m_PrintResources.Add(image1)
+            m_PrintResources.AddRange(New IDisposable() {image1, Font, smallerFont, stringFormat})
         End Try
     End Sub
     ''' <summary>
@@ -318,7 +318,7 @@ Partial Class PR_943_25
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), Font, Brushes.Black, PrintRectangleF, stringFormat)
 
         Finally
-            m_PrintResources.Add(image4)
+            m_PrintResources.AddRange(New IDisposable() {image4, Font, smallerFont, stringFormat})
         End Try
     End Sub
 End Class
