@@ -27,6 +27,7 @@ Partial Friend Class PR_943_25
         SC = 725 / 1000
 
         Num = (713 / 1000)
+        Dim pic24 As System.Drawing.Image = Nothing
 
         Try
             Dim rec As Rectangle = C1PictureBox5.Bounds
@@ -40,7 +41,6 @@ Partial Friend Class PR_943_25
                 Panel5.AutoScrollPosition = New Point(0, 0)
             End If
             '---------------------------------------------------------------
-            Dim pic24 As System.Drawing.Image = Nothing
             Me.C1PdfDocument1.NewPage()
 
             ' Only 2025 and 2026 load a form image. For any other year pic24 stays Nothing.
@@ -235,6 +235,8 @@ Partial Friend Class PR_943_25
             '************************************* Table 2 *********************************************** End
 
         Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {pic24, FMT, f1, f2})
         End Try
 
     End Sub
