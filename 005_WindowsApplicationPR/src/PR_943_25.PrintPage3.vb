@@ -12,8 +12,8 @@ Partial Friend Class PR_943_25
 #Region "F943 (Annual Return PR) 1st Page"
     ''' <summary>
     ''' Adds one page to C1PdfDocument1 and draws the form image, the header fields, six monthly day
-    ''' tables and six totals. Any exception ends drawing without a message, and whatever was
-    ''' already drawn stays on the page.
+    ''' tables and six totals. Any exception ends drawing and is reported by ActPrint_Click, which
+    ''' then saves no document.
     ''' </summary>
     Private Sub PrintPage_3()
 
@@ -234,7 +234,6 @@ Partial Friend Class PR_943_25
 
             '************************************* Table 2 *********************************************** End
 
-        Catch ex As Exception
         Finally
             m_PrintResources.AddRange(New IDisposable() {pic24, FMT, f1, f2})
         End Try
