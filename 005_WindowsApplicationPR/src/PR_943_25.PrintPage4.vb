@@ -19,6 +19,7 @@ Partial Friend Class PR_943_25
         Dim sf As New StringFormat()
         Dim mtit As Decimal = 0.725D
         Dim sgia As Decimal = 0.713D
+        Dim Bimg As System.Drawing.Image = Nothing
         Try
 
             ''''''''''''''''''''''''''''''''
@@ -39,7 +40,6 @@ Partial Friend Class PR_943_25
 
             Dim X As Integer
 
-            Dim Bimg As System.Drawing.Image = Nothing
             X = 0
             C1PdfDocument1.NewPage()
             ' Only 2025 and 2026 pick a background image in this Select.
@@ -193,14 +193,14 @@ Partial Friend Class PR_943_25
 
             ''''''''''''''''
             NewBoundsy.X = x1 + 372
-            ' The grand total uses a fixed page Y, not the block offset. Every pair of
-            ' Arabic-Indic zeros is removed from the screen text, wherever it appears.
+            ' The grand total uses a fixed page Y, not the block offset. Arabic-Indic zero cents
+            ' after a decimal separator are removed from the screen text.
             NewBoundsy.Y = y1 + 484
-            C1PdfDocument1.DrawString(Replace(TextBox440.Text, "٠٠", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
+            C1PdfDocument1.DrawString(Replace(Replace(TextBox440.Text, ".٠٠", ""), "٫٠٠", ""), normalFont11, Brushes.Black, NewBoundsy, sf)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {Bimg, normalFont11, normalFont8, sf})
         End Try
 
 
