@@ -201,10 +201,11 @@ Partial Class PR_941_23
             ' rows blank.
             If Len(vLegal_name) Then
                 vLegal_name = Trim(vLegal_name)
-                ' Periods are dropped before splitting, so they take no box. For example, "A.B.
-                ' Co" becomes "AB Co", five boxes, and the space gets its own box.
+                ' Periods and hyphens are dropped before splitting, so they take no box. For
+                ' example, "12-3456789" fills the nine boxes; characters past the ninth are left out.
                 vLegal_name = Replace(vLegal_name, ".", "")
-                For i = 0 To vLegal_name.Length - 1
+                vLegal_name = Replace(vLegal_name, "-", "")
+                For i = 0 To Math.Min(vLegal_name.Length, myTextBoxArray1.Length) - 1
                     ' Each character goes into its own box in array order. Both name arrays hold
                     ' nine boxes.
                     myTextBoxArray1(i).Text = vLegal_name.Chars(i).ToString
@@ -262,10 +263,10 @@ Partial Class PR_941_23
             TextBox37.Text = l_hashPreparer.Item(18)
             vLegal_name = l_hashPreparer.Item(19)
             vLegal_name = Trim(vLegal_name)
-            ' A value longer than five characters is written whole into a single box. Otherwise it
+            ' A value longer than five characters is written whole into the first box. Otherwise it
             ' is spread one character per box across the five boxes of myTextBoxArray4.
             If vLegal_name.Length > 5 Then
-                myTextBoxArray4(i).Text = vLegal_name
+                myTextBoxArray4(0).Text = vLegal_name
             Else
                 For i = 0 To vLegal_name.Length - 1
                     myTextBoxArray4(i).Text = vLegal_name.Chars(i).ToString
