@@ -255,12 +255,13 @@ Partial Class PR_941_22
 
             ' Mid is 1-based, so this tests the 13th character of the module string.
             If Mid(g_strCustomerModules, 13, 1) = "T" Then
-                Dim frmError As New ErrorForm
+                Using frmError As New ErrorForm
                 frmError.g_blnFlagYes = True
                 frmError.g_strTextMSG = "Do you want to create file 941 for e-file process? "
                 If frmError.ShowDialog = Windows.Forms.DialogResult.Yes Then
                     Create941InformationFile(g_Year, g_Quarter)
                 End If
+                End Using
             End If
             PrintPage_1()
             PrintPage_2()
@@ -291,8 +292,16 @@ Partial Class PR_941_22
             End If
             ' The PDF document is cleared on every exit path, including after an error.
             Me.C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts and form images the pages draw with. The document reads them until it is saved,
+    ' so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 
 End Class

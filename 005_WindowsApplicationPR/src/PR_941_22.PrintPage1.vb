@@ -40,10 +40,10 @@ Partial Friend Class PR_941_22
         ' moves where its value prints.
         Dim vcontrolX As Decimal = 7.25D
         Dim vcontrolY As Decimal = 7.13D
+        Dim img1 As Image = Nothing
 
         Try
 
-            Dim img1 As Image = Nothing
             ' A scrolled panel shifts the Location of its child controls, so the scroll is reset
             ' to the top before any Location is read. Only a negative Y triggers the reset, so a
             ' horizontal scroll is left as it is.
@@ -263,6 +263,8 @@ Partial Friend Class PR_941_22
 
 
         Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img1, NewF, NewF1})
         End Try
     End Sub
 
