@@ -23,8 +23,8 @@ Partial Friend Class PR_941_22
     ''' <summary>
     ''' Draws page one of the return into C1PdfDocument1. It puts down the form image first, then
     ''' writes each control's text at that control's on-screen location, scaled to page units. If
-    ''' any step throws, drawing stops there, fields not yet drawn are left blank and no error
-    ''' reaches the caller.
+    ''' any step throws, drawing stops there and the error goes to ActPrint_Click, which reports it
+    ''' and saves no form.
     ''' </summary>
     Private Sub PrintPage_1()
         Dim NewF As New Font(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(559252), 11)
@@ -262,7 +262,6 @@ Partial Friend Class PR_941_22
             C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox193.Text, 2, True), NewF, Brushes.Black, Rectf, sf)
 
 
-        Catch ex As Exception
         Finally
             m_PrintResources.AddRange(New IDisposable() {img1, NewF, NewF1})
         End Try
