@@ -29,9 +29,9 @@ Partial Friend Class PR_941_22
         rate_y = 0.71
         printRect = C1PdfDocument1.PageRectangle
         Dim format1 As New StringFormat()
+        Dim img As Image = Nothing
 
         Try
-            Dim img As Image = Nothing
 
             C1PdfDocument1.NewPage()
             ' A scrolled panel shifts its child controls' Location by the scroll offset. The panel
@@ -184,8 +184,8 @@ Partial Friend Class PR_941_22
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox28.Text, 2, False), PrintFont, Brushes.Black, printRect, format1)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.Add(img)
         End Try
 
     End Sub
@@ -213,9 +213,9 @@ Partial Friend Class PR_941_22
         rate_y = 0.712
         printRect = C1PdfDocument1.PageRectangle
         Dim format1 As New StringFormat()
+        Dim img As Image = Nothing
 
         Try
-            Dim img As Image = Nothing
 
             C1PdfDocument1.NewPage()
             If (C1PictureBox2.Bounds.Location.Y < 0) Then
@@ -381,8 +381,8 @@ Partial Friend Class PR_941_22
             printRect.Y = y + TextBox208.Location.Y * rate_y
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox208.Text, 2, True), PrintFont, Brushes.Black, printRect, format1)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.Add(img)
         End Try
 
     End Sub
