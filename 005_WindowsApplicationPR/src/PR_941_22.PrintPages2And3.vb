@@ -185,7 +185,7 @@ Partial Friend Class PR_941_22
 
 
         Finally
-            m_PrintResources.Add(img)
+            m_PrintResources.AddRange(New IDisposable() {img, PrintFont, PrintFont_7})
         End Try
 
     End Sub
@@ -382,7 +382,7 @@ Partial Friend Class PR_941_22
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox208.Text, 2, True), PrintFont, Brushes.Black, printRect, format1)
 
         Finally
-            m_PrintResources.Add(img)
+            m_PrintResources.AddRange(New IDisposable() {img, PrintFont, PrintFont_7})
         End Try
 
     End Sub
