@@ -25,9 +25,9 @@ Partial Friend Class PR_941_22
 
         TopRect = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat()
+        Dim img As Image = Nothing
         Try
 
-            Dim img As Image = Nothing
             ' The new page must be created before any drawing, or the image and text would land on
             ' whichever page is current.
             C1PdfDocument1.NewPage()
@@ -383,6 +383,8 @@ Partial Friend Class PR_941_22
         Catch ex As Exception
 
 
+        Finally
+            m_PrintResources.Add(img)
         End Try
     End Sub
 #End Region
