@@ -11,7 +11,7 @@ Partial Friend Class PR_941_22
     ''' Adds one new page to C1PdfDocument1 with the form image stretched over the whole page, then
     ''' writes the field values over it at fixed positions. Every position is lft or hght plus a
     ''' constant, so changing those two shifts all the printed fields together. Any exception stops
-    ''' the drawing and is swallowed, leaving the page with whatever was drawn before the failure.
+    ''' the drawing and goes to ActPrint_Click, which reports it and saves no form.
     ''' </summary>
     Private Sub PrintPage_ScheduleB()
         ' Courier New is monospaced, so every digit has the same width and right-aligned amounts
@@ -380,11 +380,8 @@ Partial Friend Class PR_941_22
             TopRect.Y = hght + 715
             C1PdfDocument1.DrawString(Replace(TextBox152.Text, ".", ""), Font, Brushes.Black, TopRect, sf)
 
-        Catch ex As Exception
-
-
         Finally
-            m_PrintResources.Add(img)
+            m_PrintResources.AddRange(New IDisposable() {img, Font, Font8})
         End Try
     End Sub
 #End Region
