@@ -18,9 +18,9 @@ Partial Friend Class PR_941_22
 
         rectF1 = C1PdfDocument1.PageRectangle
         Dim _stringFormat As New StringFormat()
+        Dim F_image As System.Drawing.Image = Nothing
 
         Try
-            Dim F_image As System.Drawing.Image = Nothing
 
 
             C1PdfDocument1.NewPage()
@@ -103,7 +103,7 @@ Partial Friend Class PR_941_22
 
             rectF1.Y = v_Space + 652
             C1PdfDocument1.DrawString(TextBox158.Text, F_Font_Normal, Brushes.Black, rectF1, _stringFormat)
-            rectF1.Y = v_Space + 660
+            rectF1.Y = v_Space + 666
             C1PdfDocument1.DrawString(TextBox157.Text, F_Font_Normal, Brushes.Black, rectF1, _stringFormat)
             rectF1.Y = v_Space + 680
             C1PdfDocument1.DrawString(TextBox156.Text + ", " + TextBox155.Text + " " + TextBox154.Text, F_Font_Normal, Brushes.Black, rectF1, _stringFormat)
@@ -116,8 +116,8 @@ Partial Friend Class PR_941_22
             rectF1.X = h_Space + 450
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), F_Font_Normal, Brushes.Black, rectF1, _stringFormat)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {F_image, F_Font_Normal, F_Font_Normal8})
         End Try
     End Sub
 #End Region
