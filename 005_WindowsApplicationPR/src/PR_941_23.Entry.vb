@@ -196,7 +196,7 @@ Partial Class PR_941_23
             ' Position 13 of the module string turns on the filing data file prompt. Mid is
             ' 1-based.
             If Mid(g_strCustomerModules, 13, 1) = "Y" Then
-                Dim myInstance As New ErrorForm
+                Using myInstance As New ErrorForm
                 myInstance.g_blnFlagYes = True
                 myInstance.g_strTextMSG = "It has been detected that you are connected into an Internet network." + _
                     " To process Electronic Filing, all the windows programs must be closed." + _
@@ -204,6 +204,7 @@ Partial Class PR_941_23
                 If myInstance.ShowDialog = DialogResult.Yes Then
                     Create941InformationFile(g_Year, g_Quarter)
                 End If
+                End Using
             End If
 
             PrintPage_1()
@@ -234,7 +235,15 @@ Partial Class PR_941_23
             End If
 
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts and form images the pages draw with. The document reads them until it is saved,
+    ' so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class

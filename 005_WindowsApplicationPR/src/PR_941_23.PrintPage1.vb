@@ -23,8 +23,8 @@ Partial Class PR_941_23
     ''' <summary>
     ''' Draws page 1 onto C1PdfDocument1. Each value is placed by scaling its on-screen control
     ''' location, so moving a control in the designer also moves it on the printed page. Any
-    ''' exception ends drawing at that point and is swallowed, so the fields after it are left out
-    ''' of the page.
+    ''' exception ends drawing at that point and goes to ActPrint_Click, which reports it and saves
+    ''' no form.
     ''' </summary>
     Private Sub PrintPage_1()
 
@@ -41,9 +41,9 @@ Partial Class PR_941_23
         Dim Y As Integer = 0
         RectF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat()
+        Dim img As Image = Nothing
 
         Try
-            Dim img As Image = Nothing
             ' When the panel is scrolled, the child controls report locations shifted by the
             ' scroll offset. Resetting the scroll first makes every Location read below match the
             ' unscrolled layout. Only a vertical scroll triggers the reset.
@@ -255,8 +255,8 @@ Partial Class PR_941_23
             RectF.Y = Y + TextBox193.Location.Y * LineSpacing
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox193.Text, 2, True), font, Brushes.Black, RectF, sf)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.Add(img)
         End Try
     End Sub
 
