@@ -256,7 +256,7 @@ Partial Class PR_941_23
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox193.Text, 2, True), font, Brushes.Black, RectF, sf)
 
         Finally
-            m_PrintResources.Add(img)
+            m_PrintResources.AddRange(New IDisposable() {img, font, font8})
         End Try
     End Sub
 
