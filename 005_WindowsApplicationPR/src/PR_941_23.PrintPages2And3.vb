@@ -29,11 +29,11 @@ Partial Class PR_941_23
         Dim PageRectangle As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf1 As StringFormat = New StringFormat()
 
-        ' Any exception ends the rest of this page without notice; the page added by NewPage stays
-        ' in the PDF with whatever was drawn before the failure.
+        ' Any exception ends the rest of this page and goes to ActPrint_Click, which reports it and
+        ' saves no form.
+        Dim bmp1 As Image = Nothing
         Try
 
-            Dim bmp1 As Image = Nothing
             '================================= begin of printing page 2 =================================
             C1PdfDocument1.NewPage()
 
@@ -163,7 +163,8 @@ Partial Class PR_941_23
             PageRectangle.X = (CDec(x + (TextBox28.Location.X * x1Pitch)))
             C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox28.Text, 2, False), oFont, Brushes.Black, PageRectangle, sf1)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.Add(bmp1)
         End Try
     End Sub
 
@@ -184,10 +185,10 @@ Partial Class PR_941_23
         Dim PageRectangle As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf1 As StringFormat = New StringFormat()
 
-        ' Any exception ends the rest of this page without notice, leaving what was already drawn.
+        ' Any exception ends the rest of this page and goes to ActPrint_Click, as on page 2.
+        Dim bmp1 As Image = Nothing
         Try
 
-            Dim bmp1 As Image = Nothing
             '================================= begin of printing page 3 =================================
             C1PdfDocument1.NewPage()
 
@@ -336,7 +337,8 @@ Partial Class PR_941_23
             PageRectangle.Y = (CDec(y + (TextBox208.Location.Y * y1Pitch)))
             C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox208.Text, 2, True), oFont, Brushes.Black, PageRectangle, sf1)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.Add(bmp1)
         End Try
 
     End Sub
