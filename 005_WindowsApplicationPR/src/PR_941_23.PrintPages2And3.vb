@@ -164,7 +164,7 @@ Partial Class PR_941_23
             C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox28.Text, 2, False), oFont, Brushes.Black, PageRectangle, sf1)
 
         Finally
-            m_PrintResources.Add(bmp1)
+            m_PrintResources.AddRange(New IDisposable() {bmp1, oFont, oFont1})
         End Try
     End Sub
 
@@ -338,7 +338,7 @@ Partial Class PR_941_23
             C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox208.Text, 2, True), oFont, Brushes.Black, PageRectangle, sf1)
 
         Finally
-            m_PrintResources.Add(bmp1)
+            m_PrintResources.AddRange(New IDisposable() {bmp1, oFont, oFont1})
         End Try
 
     End Sub
