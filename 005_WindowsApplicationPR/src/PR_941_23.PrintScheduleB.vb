@@ -19,9 +19,9 @@ Partial Friend Class PR_941_23
         r = C1PdfDocument1.PageRectangle
 
         oFormat = New StringFormat()
+        Dim WatermarkImage As Image = Nothing
 
         Try
-            Dim WatermarkImage As Image = Nothing
 
             ' A new page is added before anything is drawn, so the image and all fields land on
             ' this page and not on an earlier one.
@@ -410,6 +410,8 @@ Partial Friend Class PR_941_23
             C1PdfDocument1.DrawString(Replace(TextBox152.Text, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(580188), ""), fontText, Brushes.Black, r, oFormat)
 
         Catch ex As Exception
+        Finally
+            m_PrintResources.Add(WatermarkImage)
         End Try
 
     End Sub
