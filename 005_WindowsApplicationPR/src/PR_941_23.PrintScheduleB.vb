@@ -4,7 +4,7 @@ Partial Friend Class PR_941_23
     ''' <summary>
     ''' Draws one page onto C1PdfDocument1 with the form image and every field at a fixed position.
     ''' CurrentX and CurrentY stay 0, so each offset below is an absolute page position. Any
-    ''' exception ends the method silently, and the page keeps whatever was drawn before it.
+    ''' exception ends the method and goes to ActPrint_Click, which reports it and saves no form.
     ''' </summary>
     Private Sub PrintPage_ScheduleB()
 
@@ -409,9 +409,8 @@ Partial Friend Class PR_941_23
             r.Y = CurrentY + 715
             C1PdfDocument1.DrawString(Replace(TextBox152.Text, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(580188), ""), fontText, Brushes.Black, r, oFormat)
 
-        Catch ex As Exception
         Finally
-            m_PrintResources.Add(WatermarkImage)
+            m_PrintResources.AddRange(New IDisposable() {WatermarkImage, fontText, fontSmallText})
         End Try
 
     End Sub
