@@ -24,8 +24,8 @@ Partial Class PR_941_23
         Dim y As Integer = 0
         _RectF = C1PdfDocument1.PageRectangle
         Dim _StringFormat As New StringFormat()
+        Dim _Image As Image = Nothing
         Try
-            Dim _Image As Image = Nothing
             C1PdfDocument1.NewPage()
             If C1PictureBox4.Bounds.Location.Y < 0 Then
                 Panel4.AutoScrollPosition = New Drawing.Point(0, 0)
@@ -87,7 +87,8 @@ Partial Class PR_941_23
             _RectF.Y = y + 605
             _RectF.X = x + 450
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), _FontStyle, Brushes.Black, _RectF, _StringFormat)
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {_Image, _FontStyle, _FontStyle1})
         End Try
     End Sub
 
