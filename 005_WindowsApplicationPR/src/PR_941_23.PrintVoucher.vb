@@ -72,7 +72,7 @@ Partial Class PR_941_23
             _RectF.Y = y + 652
             C1PdfDocument1.DrawString(TextBox158.Text, _FontStyle, Brushes.Black, _RectF, _StringFormat) '稅籍編號
 
-            _RectF.Y = y + 660
+            _RectF.Y = y + 666
             C1PdfDocument1.DrawString(TextBox157.Text, _FontStyle, Brushes.Black, _RectF, _StringFormat) '納稅義務人單位名稱
 
             _RectF.Y = y + 680
