@@ -105,14 +105,14 @@ Partial Class PR_941_22
             myHashTable = New Hashtable()
             RetrieveCompanyInfomation(myHashTable)
 
-            ' A missing item is Nothing, which has length 0, so the split is skipped. The arrays
-            ' must have at least one box per remaining character, or the index throws.
+            ' A missing item is Nothing, which has length 0, so the split is skipped.
             strTemp = myHashTable.Item(0)
             If Len(strTemp) <> 0 Then
                 strTemp = Trim(strTemp)
                 ' Count -1 removes every occurrence, and the binary compare is case-sensitive.
                 strTemp = Replace(strTemp, eVGQMKQ, "", 1, -1, CompareMethod.Binary)
-                For i = 0 To strTemp.Length - 1
+                ' Characters past the ninth box are left out.
+                For i = 0 To Math.Min(strTemp.Length, myTextBoxArray1.Length) - 1
                     myTextBoxArray1(i).Text = strTemp.Chars(i).ToString
                     myTextBoxArray2(i).Text = strTemp.Chars(i).ToString
                 Next
