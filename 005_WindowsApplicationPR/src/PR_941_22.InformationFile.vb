@@ -17,6 +17,7 @@ Partial Class PR_941_22
         Dim xmlSetting As New System.Xml.XmlWriterSettings
         xmlSetting.Indent = True
         Dim myXw As Xml.XmlWriter = System.Xml.XmlWriter.Create(StrFilePath, xmlSetting)
+        Try
         With myXw
             .WriteStartDocument()
             ' Element names and nesting make up the saved file's layout. Sections are written in
@@ -475,6 +476,12 @@ Partial Class PR_941_22
             ' call.
             .Close()
         End With
+        Catch
+            ' Release the file and remove the incomplete copy before passing the error on.
+            myXw.Close()
+            System.IO.File.Delete(StrFilePath)
+            Throw
+        End Try
     End Sub
 
     ''' <summary>
