@@ -221,7 +221,7 @@ Partial Class PR_944_21
             Next
             TextBox69.Text = FormatNumber(dblTotalTax, 2)
         Catch ex As Exception
-            ' do nothing
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
@@ -356,6 +356,14 @@ Partial Class PR_944_21
                 My.Computer.FileSystem.DeleteFile(file_name)
             End If
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 End Class
