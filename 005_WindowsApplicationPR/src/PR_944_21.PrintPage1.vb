@@ -33,12 +33,12 @@ Partial Friend Class PR_944_21
         ' prints at (370, 712). Both factors assume the background image fills the page rectangle.
         Dim xOffset As Decimal = 74 / 100
         Dim yOffset As Decimal = 712 / 1000
+        Dim printImage As Drawing.Image = Nothing
         Try
             Dim location As Drawing.Point = C1PictureBox1.Bounds().Location
             ' Controls inside a scrolled AutoScroll panel report shifted Locations. Scrolling back
             ' to the top makes every Location below match the unscrolled form layout.
             If location.Y < 0 Then Panel1.AutoScrollPosition = New Drawing.Point(0, 0)
-            Dim printImage As Drawing.Image = Nothing
             ' Only 2023 has a background image. Another year needs its own Case with that year's
             ' blank form.
             Select Case g_Year
@@ -167,8 +167,8 @@ Partial Friend Class PR_944_21
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox16.Text, 2, False), printFont, Brushes.Black, printRect, sf)
             printRect.Y = y + TextBox18.Location.Y * yOffset
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox18.Text, 2, False), printFont, Brushes.Black, printRect, sf)
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {printImage, printFont, printFont8, sf})
         End Try
 
     End Sub
