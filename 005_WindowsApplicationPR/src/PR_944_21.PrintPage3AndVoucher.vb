@@ -71,6 +71,7 @@ Partial Class PR_944_21
         Dim Column As Decimal = 0.712D
         Dim Line As Decimal = 0.74D
 
+        Dim imageToPrint As Image = Nothing
         'scroll to upper left
         Try
             ' Child locations inside an AutoScroll panel move as it scrolls, so a scrolled panel
@@ -79,7 +80,6 @@ Partial Class PR_944_21
             If C1PictureBox3.Bounds.Location.Y < 0 Then
                 Panel3.AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
-            Dim imageToPrint As Image = Nothing
 
             ' Each print routine starts its own page, so the order in which the routines are
             ' called sets the page order in the PDF.
@@ -241,8 +241,8 @@ Partial Class PR_944_21
             rectF1.Y = TopMargin + Column * TextBox107.Location.Y
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox107.Text, 2, False), TextFont, Brushes.Black, rectF1, format1)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imageToPrint, TextFont, TextFont2, format1})
         End Try
 
     End Sub
@@ -263,12 +263,12 @@ Partial Class PR_944_21
         Dim Column As Decimal = 0.712D
         Dim Line As Decimal = 0.74D
 
+        Dim imageToPrint As Image = Nothing
         'scroll to upper left
         Try
             If C1PictureBox4.Bounds.Location.Y < 0 Then
                 Panel4.AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
-            Dim imageToPrint As Image = Nothing
 
             C1PdfDocument1.NewPage()
 
@@ -306,8 +306,8 @@ Partial Class PR_944_21
             rectF1.Y = TopMargin + Column * TextBox153.Location.Y
             rectF1.X = LeftMargin + Line * TextBox153.Location.X
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), TextFont, Brushes.Black, rectF1, format1)
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imageToPrint, TextFont, TextFont2, format1})
         End Try
 
     End Sub
