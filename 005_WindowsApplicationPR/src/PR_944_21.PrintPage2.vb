@@ -41,6 +41,7 @@ Partial Friend Class PR_944_21
         Dim DistanceBetweenTwoLines As Decimal = 0.74D
         Dim DistanceBetweenTwo_Lines As Decimal = 0.712D
 
+        Dim objImage As Image = Nothing
         Try
 
 
@@ -52,7 +53,6 @@ Partial Friend Class PR_944_21
                 Me.Panel2.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim objImage As Image = Nothing
 
             ' The page is added and the form image drawn before any text, so the values print over
             ' the image and are not hidden by it.
@@ -183,8 +183,8 @@ Partial Friend Class PR_944_21
             End If
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {objImage, drawFont, drawFont1, sf})
         End Try
 
     End Sub
