@@ -71,7 +71,7 @@ Partial Class PR_944_23
 
     ''' <summary>
     ''' Fills the twelve month boxes and TextBox69 with daily liabilities summed per month. Any
-    ''' exception is swallowed, which can leave the boxes partly filled.
+    ''' exception is shown as a message, and the boxes can be left partly filled.
     ''' </summary>
     Private Sub GetTaxLiability(ByVal datFirstDay As Date, ByVal datLastDay As Date)
         ' Sized (13, 32) so that month 1 to 12 and day 1 to 31 index the arrays directly. Index 0
@@ -123,6 +123,7 @@ Partial Class PR_944_23
             ' This sum of rounded monthly totals is what step 5 compares against TextBox71.
             TextBox69.Text = FormatNumber(dblTotalMonhtlyRate, 2)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
@@ -265,7 +266,15 @@ Partial Class PR_944_23
             If IO.File.Exists(strFilename) Then My.Computer.FileSystem.DeleteFile(strFilename)
 
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class
