@@ -48,7 +48,7 @@ Partial Friend Class PR_944_24
                 ' across the nine boxes of myTextBoxArray1.
                 strTemp = Replace(strTemp, "-", "")
                 Dim k As Integer
-                For k = 0 To strTemp.Length - 1
+                For k = 0 To Math.Min(strTemp.Length, myTextBoxArray1.Length) - 1
                     myTextBoxArray1(k).Text = strTemp(k).ToString
                 Next
             End If
@@ -77,9 +77,13 @@ Partial Friend Class PR_944_24
             strTemp = myPreparerInfor(19) 'phone
             strTemp = Trim(strTemp)
             Dim n As Integer
-            For n = 0 To strTemp.Length - 1
-                myTextBoxArray4(n).Text = strTemp(n).ToString
-            Next
+            If strTemp.Length > 5 Then
+                myTextBoxArray4(0).Text = strTemp
+            Else
+                For n = 0 To strTemp.Length - 1
+                    myTextBoxArray4(n).Text = strTemp(n).ToString
+                Next
+            End If
             ' The signer comes from the company record or the preparer record depending on the
             ' setup flag.
             If Utility.g_blnDefaultUseCompanyPreparerInformationForSigner_Setup = True Then
@@ -171,7 +175,7 @@ Partial Friend Class PR_944_24
         Else
             CheckBox5.Checked = True
             GetTaxLiability(datFirstDay, datLastDay)
-            If Decimal.Parse(TextBox69.Text) <> Decimal.Parse(TextBox71.Text) Then
+            If TextBox69.Text <> "" AndAlso Decimal.Parse(TextBox69.Text) <> Decimal.Parse(TextBox71.Text) Then
                 TextBox22.Text = FormatNumber(Decimal.Parse(TextBox69.Text) - Decimal.Parse(TextBox21.Text), 2)
             End If
         End If
@@ -215,11 +219,11 @@ Partial Friend Class PR_944_24
                         ' Each product is rounded to cents before the sum, so the day matches
                         ' per-line rounding; two products of 0.006 give 0.01 + 0.01 = 0.02, where
                         ' summing first would give 0.01.
-                        decTaxes = Val(Format(decRate4Wages1(intMonth, intDay) * m_dblRate4, "0.00")) + _
-                                   Val(Format(decRate4Wages2(intMonth, intDay) * m_dblRate4, "0.00")) + _
-                                   Val(Format(decRate5Wages1(intMonth, intDay) * m_dblRate5, "0.00")) + _
-                                   Val(Format(decRate5Wages2(intMonth, intDay) * m_dblRate5, "0.00")) + _
-                                   Val(Format(decRate3Wages(intMonth, intDay) * m_dblRate3, "0.00"))
+                        decTaxes = Math.Round(decRate4Wages1(intMonth, intDay) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + _
+                                   Math.Round(decRate4Wages2(intMonth, intDay) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + _
+                                   Math.Round(decRate5Wages1(intMonth, intDay) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + _
+                                   Math.Round(decRate5Wages2(intMonth, intDay) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + _
+                                   Math.Round(decRate3Wages(intMonth, intDay) * m_dblRate3, 2, MidpointRounding.AwayFromZero)
                         datDay = Date.Parse(intMonth.ToString & "/" & intDay.ToString & "/" & g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         decFWT = GetFederalDeductionAmount(datDay, datDay, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
                         decMonthTotal = decMonthTotal + FormatNumber(decTaxes + decFWT, 2)
@@ -232,6 +236,7 @@ Partial Friend Class PR_944_24
             Next
             TextBox69.Text = FormatNumber(decTotal, 2)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
@@ -346,8 +351,16 @@ Partial Friend Class PR_944_24
                 My.Computer.FileSystem.DeleteFile(strPDFFileName)
             End If
             Me.C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
 
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class
