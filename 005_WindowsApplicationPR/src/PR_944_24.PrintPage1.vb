@@ -23,10 +23,11 @@ Partial Friend Class PR_944_24
         stringFormat = New StringFormat
 
         ' Screen positions are scaled separately on each axis. For example, a control at (400, 50)
-        ' prints at X = 400 * 0.74 = 296 and Y = 50 * 7.12 = 356.
+        ' prints at X = 400 * 0.74 = 296 and Y = 50 * 0.712 = 35.6.
         addX = 0.74
-        addY = 7.12
+        addY = 0.712
 
+        Dim p As System.Drawing.Image = Nothing
         Try
             Dim t_Rectangle As Rectangle
             t_Rectangle = C1PictureBox1.Bounds
@@ -39,7 +40,6 @@ Partial Friend Class PR_944_24
                 Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim p As System.Drawing.Image = Nothing
 
             ' Only 2024 loads a form image. For any other year p stays Nothing.
             Select Case Utility.g_Year
@@ -211,7 +211,8 @@ Partial Friend Class PR_944_24
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox18.Text, 2, False), pageFont14_B, Brushes.Black, rectF1, stringFormat)
 
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {p, pageFont14_B, pageFont, stringFormat})
         End Try
 
     End Sub
