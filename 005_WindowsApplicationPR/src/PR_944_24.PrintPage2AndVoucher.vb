@@ -19,9 +19,10 @@ Partial Class PR_944_24
         ' = 370 and 500 * 0.712 = 356.
         Dim g_LineHeight As Decimal = 74 / 100
         Dim g_ColWidth As Decimal = 712 / 1000
+        Dim img As Image = Nothing
 
-        ' Any exception in this block ends the page silently and keeps whatever was already drawn.
-        ' The page added by NewPage stays in the document.
+        ' Any exception in this block ends the page and goes to ActPrint_Click, which reports it
+        ' and saves no PDF.
         Try
 
 
@@ -35,7 +36,6 @@ Partial Class PR_944_24
             End If
 
 
-            Dim img As Image = Nothing
             ' Each call adds one page, so the order of calls sets the page order.
             Me.C1PdfDocument1.NewPage()
             ' Only 2024 loads a background; for any other year img stays Nothing.
@@ -210,8 +210,8 @@ Partial Class PR_944_24
             End If
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, Heading1Font, Heading2Font, fmt})
         End Try
     End Sub
     ''' <summary>
@@ -230,6 +230,7 @@ Partial Class PR_944_24
         Dim g_LineHeight As Decimal = 74 / 100
         Dim g_ColWidth As Decimal = 712 / 1000
 
+        Dim img As Image = Nothing
         Try
 
 
@@ -240,7 +241,6 @@ Partial Class PR_944_24
             End If
 
 
-            Dim img As Image = Nothing
             Me.C1PdfDocument1.NewPage()
             Select Case Utility.g_Year
 
@@ -280,8 +280,8 @@ Partial Class PR_944_24
             rect.Y = g_currY + Me.TextBox153.Location.Y * g_ColWidth
             rect.X = g_currX + Me.TextBox153.Location.X * g_LineHeight
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox153.Text, 2, False), Heading1Font, Brushes.Black, rect, fmt)
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, Heading1Font, Heading2Font, fmt})
         End Try
     End Sub
 
