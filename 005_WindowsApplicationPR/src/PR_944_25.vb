@@ -152,7 +152,7 @@ Partial Class PR_944_25
             Call GetTaxLiability(datFirstDay, datLastDay)
             ' TextBox22 gets the monthly total minus the line total. For example, 5,000.03 -
             ' 5,000.00 = 0.03. It is left untouched when the two agree.
-            If Decimal.Parse(TextBox69.Text) = Decimal.Parse(TextBox71.Text) Then
+            If TextBox69.Text = "" OrElse Decimal.Parse(TextBox69.Text) = Decimal.Parse(TextBox71.Text) Then
             Else
                 TextBox22.Text = FormatNumber(Decimal.Parse(TextBox69.Text) - Decimal.Parse(TextBox21.Text), 2)
             End If
@@ -208,9 +208,8 @@ Partial Class PR_944_25
                         ' Each part is rounded to cents before summing, so daily amounts add up to
                         ' the displayed cents.
                         curIncomeTax = Val(VB.Format(curFWT(intMonth, intDay) * m_dblRate4, "#0.00")) + Val(VB.Format(curEICarned(intMonth, intDay) * m_dblRate4, "#0.00")) + Val(VB.Format(curFWTOT(intMonth, intDay) * m_dblRate5, "#0.00")) + Val(VB.Format(curSocialTax(intMonth, intDay) * m_dblRate5, "#0.00")) + Val(VB.Format(curMedicareTax(intMonth, intDay) * m_dblRate3, "#0.00"))
-                        ' The text is month-day-year. Days with all-zero amounts are skipped, so
-                        ' no date is built for them.
-                        datBuffer = intMonth.ToString & "-" & intDay.ToString & "-" & g_Year.ToString
+                        ' Days with all-zero amounts are skipped, so no date is built for them.
+                        datBuffer = New Date(g_Year, intMonth, intDay)
                         curFederalWT = GetFederalDeductionAmount(datBuffer, datBuffer, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
                         ' The daily total, including withholding, is rounded to cents before it is
                         ' added to the month.
@@ -224,6 +223,7 @@ Partial Class PR_944_25
             TextBox69.Text = FormatNumber(curTotalTax, 2)
 
         Catch Err As Exception
+            MsgBox("Error Retrieve Tax Liability." & SPACE_3 & Err.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub GetMounthCollections()
@@ -334,8 +334,15 @@ TextBox70.Leave
             ' the company folder.
             If System.IO.File.Exists(pdfPath944) = True Then My.Computer.FileSystem.DeleteFile(pdfPath944)
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
 
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class
