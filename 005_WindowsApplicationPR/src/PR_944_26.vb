@@ -157,7 +157,7 @@ Partial Class PR_944_26
             '5b Taxes before adjustments  (add lines 2 and 4).  
 
             GetTaxLiability(dtmFirstDay, dtmLastDay)
-            If Decimal.Parse(TextBox69.Text) <> Decimal.Parse(TextBox71.Text) Then
+            If TextBox69.Text <> "" AndAlso Decimal.Parse(TextBox69.Text) <> Decimal.Parse(TextBox71.Text) Then
 
                 TextBox22.Text = FormatNumber(Decimal.Parse(TextBox69.Text) - Decimal.Parse(TextBox21.Text), 2)
             End If
@@ -227,7 +227,7 @@ Partial Class PR_944_26
             TextBox69.Text = FormatNumber(sglTotalQuaterly, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub GetMounthCollections()
@@ -333,7 +333,15 @@ Partial Class PR_944_26
             ' The PDF is removed once StartAndWaitProcess returns, and also after a failure.
             If File.Exists(strFileSource) Then : My.Computer.FileSystem.DeleteFile(strFileSource) : End If
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class
