@@ -59,6 +59,7 @@ Partial Class PR_944_26
         xxx = 0.74D
         yyy = 0.712D
         Dim singlechar As String = String.Empty
+        Dim img As Image = Nothing
         Try
             Dim myhhh As Rectangle = C1PictureBox1.Bounds
             ' A negative Y means the panel is scrolled down. Scrolling back to the top makes every
@@ -67,7 +68,6 @@ Partial Class PR_944_26
             If myhhh.Location.Y < 0 Then
                 Panel1.AutoScrollPosition = New Point(0, 0)
             End If
-            Dim img As Image = Nothing
             ' The background must be drawn before any text so the entries sit on top of it. It is
             ' stretched to the full page rectangle, so the scale factors only hold for that page
             ' size.
@@ -261,8 +261,8 @@ Partial Class PR_944_26
             rngePos.Y = CType(CType(yposi, Decimal) + CType(TextBox18.Location.Y * yyy, Decimal), Single)
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox18.Text, 2, False), fontaa, Brushes.Black, rngePos, sf)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, fontaa, fontsmall, sf})
         End Try
 
     End Sub
