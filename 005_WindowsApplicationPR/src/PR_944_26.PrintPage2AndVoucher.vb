@@ -70,8 +70,9 @@ Partial Friend Class PR_944_26
         ' screen is drawn at 370, 213.6 on the page.
         XPix = 0.74D
         YPix = 0.712D
-        ' An exception anywhere below stops drawing at that point. The new page and whatever was
-        ' already drawn on it stay in the document.
+        Dim name1 As Image = Nothing
+        ' An exception anywhere below stops drawing at that point and goes to ActPrint_Click,
+        ' which reports it and saves no PDF.
         Try
             Dim r As Rectangle = C1PictureBox2.Bounds
             Dim p As Point = r.Location
@@ -82,7 +83,6 @@ Partial Friend Class PR_944_26
                 Me.Panel2.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim name1 As Image = Nothing
             ' Each call adds exactly one page to the document.
             C1PdfDocument1.NewPage()
             ' The form image is drawn first so that all text is drawn on top of it, and it is
@@ -229,8 +229,8 @@ Partial Friend Class PR_944_26
                     End If
                 Next
             End If
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {name1, MyArial_Bld12, MyArial8_Bld, sf})
         End Try
     End Sub
 
@@ -252,6 +252,7 @@ Partial Friend Class PR_944_26
         sf = New StringFormat
         XPix = 0.74D
         YPix = 0.712D  ' to correct error lines apper 1/6 inch
+        Dim name1 As Image = Nothing
         Try
             Dim r As Rectangle = C1PictureBox4.Bounds
             Dim p As Point = r.Location
@@ -259,7 +260,6 @@ Partial Friend Class PR_944_26
                 Me.Panel4.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim name1 As Image = Nothing
             C1PdfDocument1.NewPage()
             name1 = My.Resources._25_f944_v            ' printing graphic file ++++++++++++++++++++++
             C1PdfDocument1.DrawImage(name1, C1PdfDocument1.PageRectangle)
@@ -297,8 +297,8 @@ Partial Friend Class PR_944_26
             rect.X = XCol + TextBox153.Location.X * XPix
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), MyArial_Bld12, Brushes.Black, rect, sf)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {name1, MyArial_Bld12, MyArial8_Bld, sf})
         End Try
     End Sub
 
