@@ -63,6 +63,7 @@ Partial Class PR_944_25
         ' lands at X = 400 * 0.74 = 296 and Y = 250 * 0.712 = 178.
         W = 0.74D
         H = 0.712D
+        Dim imgPayroll As Image = Nothing
         Try
             ' Child Location values shift with the panel's scroll offset, and a negative Y means
             ' the panel is scrolled. Resetting the scroll makes the Locations match the form image
@@ -70,7 +71,6 @@ Partial Class PR_944_25
             If C1PictureBox2.Bounds.Location.Y < 0 Then
                 Panel2.AutoScrollPosition = New Drawing.Point(0, 0)
             End If
-            Dim imgPayroll As Image = Nothing
             Me.C1PdfDocument1.NewPage()
             ' Only the 2025 image path is loaded here, so any other g_Year leaves imgPayroll as
             ' Nothing.
@@ -237,7 +237,8 @@ Partial Class PR_944_25
                 Next
             End If
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imgPayroll, myPrinterFont, myPrinterFont8, str})
         End Try
     End Sub
 #End Region
@@ -261,11 +262,11 @@ Partial Class PR_944_25
         Dim str As New StringFormat
         W = 0.74D
         H = 0.712D
+        Dim imgPayroll As Image = Nothing
         Try
             If C1PictureBox4.Bounds.Location.Y < 0 Then
                 Panel4.AutoScrollPosition = New Drawing.Point(0, 0)
             End If
-            Dim imgPayroll As Image = Nothing
             Me.C1PdfDocument1.NewPage()
             If g_Year = 2025 Then
                 imgPayroll = Image.FromFile(g_strPayrollImagePath & "payment_2025.jpg")
@@ -298,7 +299,8 @@ Partial Class PR_944_25
             cellRect.X = x + (TextBox153.Location.X * W)
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), myPrinterFont, Brushes.Black, cellRect, str)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imgPayroll, myPrinterFont, myPrinterFont8, str})
         End Try
     End Sub
 #End Region
