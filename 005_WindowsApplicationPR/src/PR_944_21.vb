@@ -48,9 +48,9 @@ Partial Class PR_944_21
             If Len(strTemp) <> 0 Then
                 strTemp = Trim(strTemp)
                 strTemp = Replace(strTemp, "-", "")
-                ' Hyphens are removed so that each digit lands in its own box. myTextBoxArray1
-                ' needs at least one box per remaining character.
-                For i As Integer = 0 To strTemp.Length - 1
+                ' Hyphens are removed so that each digit lands in its own box. Characters beyond
+                ' the boxes of myTextBoxArray1 are not shown.
+                For i As Integer = 0 To Math.Min(strTemp.Length, myTextBoxArray1.Length) - 1
                     myTextBoxArray1(i).Text = strTemp.Chars(i).ToString
                 Next
             End If
@@ -80,10 +80,15 @@ Partial Class PR_944_21
             'Title
             strTemp = hashPreparer.Item(payApplyTo.ePayTo31)
             strTemp = Trim(strTemp)
-            ' Spreads the trimmed title one character per box. An empty title fills none.
-            For i As Integer = 0 To strTemp.Length - 1
-                myTextBoxArray4(i).Text = strTemp.Chars(i).ToString
-            Next
+            ' Spreads the trimmed title one character per box. An empty title fills none; one longer
+            ' than the five boxes goes whole into the first.
+            If strTemp.Length > 5 Then
+                myTextBoxArray4(0).Text = strTemp
+            Else
+                For i As Integer = 0 To strTemp.Length - 1
+                    myTextBoxArray4(i).Text = strTemp.Chars(i).ToString
+                Next
+            End If
             ' The signer's name, email and phone come from the company record or from the preparer
             ' record, depending on this setting.
             If g_blnDefaultUseCompanyPreparerInformationForSigner_Setup = True Then
@@ -201,11 +206,11 @@ Partial Class PR_944_21
                     If pvMonthly(i, j) <> 0 Or pvTips(i, j) <> 0 Or pvSSWages(i, j) <> 0 Or pvMedWages(i, j) <> 0 Or pvTemp(i, j) <> 0 Then
                         ' Each product is rounded to two decimals before summing, so the day total
                         ' matches the amounts rounded line by line.
-                        tempSS = Val(Format(pvMonthly(i, j) * m_dblRate4, FORMAT_ROUND_2)) +
-                            Val(Format(pvSSWages(i, j) * m_dblRate4, FORMAT_ROUND_2)) +
-                            Val(Format(pvTips(i, j) * m_dblRate5, FORMAT_ROUND_2)) +
-                            Val(Format(pvMedWages(i, j) * m_dblRate5, FORMAT_ROUND_2)) +
-                            Val(Format(pvTemp(i, j) * m_dblRate3, FORMAT_ROUND_2))
+                        tempSS = Math.Round(pvMonthly(i, j) * m_dblRate4, 2, MidpointRounding.AwayFromZero) +
+                            Math.Round(pvSSWages(i, j) * m_dblRate4, 2, MidpointRounding.AwayFromZero) +
+                            Math.Round(pvTips(i, j) * m_dblRate5, 2, MidpointRounding.AwayFromZero) +
+                            Math.Round(pvMedWages(i, j) * m_dblRate5, 2, MidpointRounding.AwayFromZero) +
+                            Math.Round(pvTemp(i, j) * m_dblRate3, 2, MidpointRounding.AwayFromZero)
 
                         dateTemp = Date.Parse(i.ToString & "/" & j.ToString & "/" & g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                         decFWT = GetFederalDeductionAmount(dateTemp, dateTemp, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
