@@ -62,9 +62,9 @@ Partial Class PR_944_23
                 ' fill the nine boxes.
                 strTemp = Replace(strTemp, eSTtrkpk2xnMmkLUTv.eHJNYN113(812068), "")
 
-                ' The stripped value must fit the nine boxes in myTextBoxArray1. A longer one
-                ' throws here, and the Catch then skips every field below.
-                For i As Integer = 0 To strTemp.Length - 1
+                ' The stripped value fills the nine boxes in myTextBoxArray1; characters beyond
+                ' the ninth are not shown.
+                For i As Integer = 0 To Math.Min(strTemp.Length, myTextBoxArray1.Length) - 1
                     myTextBoxArray1(i).Text = strTemp(i).ToString
                 Next
             End If
@@ -104,11 +104,14 @@ Partial Class PR_944_23
             ' untouched.
             strTemp = myReceivedHashTblForPreparer(19)
             strTemp = Trim(strTemp)
-            ' The value must fit the five boxes in myTextBoxArray4. A longer one throws and ends
-            ' the fill here.
-            For i As Integer = 0 To strTemp.Length - 1
-                myTextBoxArray4(i).Text = strTemp(i).ToString
-            Next
+            ' A value longer than the five boxes in myTextBoxArray4 goes whole into the first.
+            If strTemp.Length > 5 Then
+                myTextBoxArray4(0).Text = strTemp
+            Else
+                For i As Integer = 0 To strTemp.Length - 1
+                    myTextBoxArray4(i).Text = strTemp(i).ToString
+                Next
+            End If
 
             ' True takes the signer from company keys 12–14. False takes it from preparer keys
             ' 20–22.
