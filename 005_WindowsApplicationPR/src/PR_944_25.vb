@@ -43,11 +43,11 @@ Partial Class PR_944_25
             Call RetrieveCompanyInfomation(arrBuffer)
             strEINNumbers = CStr(arrBuffer(0))
             ' After dashes are removed, each EIN character goes into its own box. There are nine
-            ' boxes, so a longer value throws, and the Catch below then skips every later field.
+            ' boxes; characters beyond the ninth are not shown.
             If Len(strEINNumbers) Then
                 strEINNumbers = Trim(strEINNumbers)
                 strEINNumbers = Replace(strEINNumbers, "-", "")
-                For I = 0 To strEINNumbers.Length - 1
+                For I = 0 To Math.Min(strEINNumbers.Length, myTextBoxArray1.Length) - 1
                     myTextBoxArray1(I).Text = strEINNumbers.Chars(I).ToString
                 Next
             End If
@@ -76,10 +76,15 @@ Partial Class PR_944_25
             TextBox37.Text = CStr(arrPreparer(18))
             strEINNumbers = CStr(arrPreparer(19))
             strEINNumbers = Trim(strEINNumbers)
-            ' Each preparer ID character goes into one of five boxes. An empty ID fills none.
-            For intJ = 0 To strEINNumbers.Length - 1
-                myTextBoxArray4(intJ).Text = strEINNumbers.Chars(intJ).ToString
-            Next
+            ' Each preparer ID character goes into one of five boxes. An empty ID fills none; a
+            ' longer one goes whole into the first box.
+            If strEINNumbers.Length > 5 Then
+                myTextBoxArray4(0).Text = strEINNumbers
+            Else
+                For intJ = 0 To strEINNumbers.Length - 1
+                    myTextBoxArray4(intJ).Text = strEINNumbers.Chars(intJ).ToString
+                Next
+            End If
 
             ' The signer name, title and phone come from the company record or the preparer
             ' record, depending on the setup flag.
@@ -207,7 +212,7 @@ Partial Class PR_944_25
                         curMedicareTax(intMonth, intDay) <> Decimal.Zero Then
                         ' Each part is rounded to cents before summing, so daily amounts add up to
                         ' the displayed cents.
-                        curIncomeTax = Val(VB.Format(curFWT(intMonth, intDay) * m_dblRate4, "#0.00")) + Val(VB.Format(curEICarned(intMonth, intDay) * m_dblRate4, "#0.00")) + Val(VB.Format(curFWTOT(intMonth, intDay) * m_dblRate5, "#0.00")) + Val(VB.Format(curSocialTax(intMonth, intDay) * m_dblRate5, "#0.00")) + Val(VB.Format(curMedicareTax(intMonth, intDay) * m_dblRate3, "#0.00"))
+                        curIncomeTax = Math.Round(curFWT(intMonth, intDay) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + Math.Round(curEICarned(intMonth, intDay) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + Math.Round(curFWTOT(intMonth, intDay) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + Math.Round(curSocialTax(intMonth, intDay) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + Math.Round(curMedicareTax(intMonth, intDay) * m_dblRate3, 2, MidpointRounding.AwayFromZero)
                         ' Days with all-zero amounts are skipped, so no date is built for them.
                         datBuffer = New Date(g_Year, intMonth, intDay)
                         curFederalWT = GetFederalDeductionAmount(datBuffer, datBuffer, PR_DeductionDefault._FederalWT, PR_EmployeeType._941)
