@@ -41,10 +41,8 @@ Partial Class PR_944_26
                 CompanyName = Replace(CompanyName, " ", "")
 
                 '---filling for mCopanyName for formating box 1
-                For index As Integer = 0 To CompanyName.Length - 1
-                    ' There are nine boxes, so the name needs at most nine non-space characters. A
-                    ' longer name raises an error that goes to the Catch below, and the remaining
-                    ' fields are not filled.
+                For index As Integer = 0 To Math.Min(CompanyName.Length, myTextBoxArray1.Length) - 1
+                    ' There are nine boxes; non-space characters beyond the ninth are not shown.
                     Me.myTextBoxArray1(index).Text = CompanyName(index).ToString
                 Next
 
@@ -74,10 +72,15 @@ Partial Class PR_944_26
             CompanyName = hstbPreparer.Item(19)
             CompanyName = Trim(CompanyName)
             ' Unlike the company name, only the outer spaces are trimmed here. Every character,
-            ' including inner spaces, fills the five boxes in myTextBoxArray4.
-            For index As Integer = 0 To CompanyName.Length - 1
-                Me.myTextBoxArray4(index).Text = CompanyName(index).ToString
-            Next
+            ' including inner spaces, fills the five boxes in myTextBoxArray4; a value longer than
+            ' the five boxes goes whole into the first.
+            If CompanyName.Length > 5 Then
+                Me.myTextBoxArray4(0).Text = CompanyName
+            Else
+                For index As Integer = 0 To CompanyName.Length - 1
+                    Me.myTextBoxArray4(index).Text = CompanyName(index).ToString
+                Next
+            End If
 
             ' The signer comes from company items 12 to 14 when the setup flag is on, otherwise
             ' from preparer items 20 to 22.
@@ -198,11 +201,11 @@ Partial Class PR_944_26
 
                         ' Each part is rounded to cents before the parts are added, so two parts
                         ' of 1.004 give 1.00 + 1.00 = 2.00 rather than 2.01.
-                        sglFicaAmt = (Val(Format(CDec(arrHearnAmt(intMonth, intDay)) * m_dblRate4, "0.00")) + _
-                           Val(Format(CDec(arrFicaMedicareAmt(intMonth, intDay)) * m_dblRate4, "0.00")) + _
-                           Val(Format(CDec(arrFicaSocSecAmt(intMonth, intDay)) * m_dblRate5, "0.00")) + _
-                           Val(Format(CDec(arrFwtAmt(intMonth, intDay)) * m_dblRate5, "0.00")) + _
-                           Val(Format(CDec(arrAdditionalMedTaxAmt(intMonth, intDay)) * m_dblRate3, "0.00")))
+                        sglFicaAmt = (Math.Round(CDec(arrHearnAmt(intMonth, intDay)) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrFicaMedicareAmt(intMonth, intDay)) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrFicaSocSecAmt(intMonth, intDay)) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrFwtAmt(intMonth, intDay)) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrAdditionalMedTaxAmt(intMonth, intDay)) * m_dblRate3, 2, MidpointRounding.AwayFromZero))
 
                         ' This month-day-year text is parsed in the invariant culture.
                         datTempDate = Date.Parse(intMonth.ToString + "-" + intDay.ToString + "-" + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
