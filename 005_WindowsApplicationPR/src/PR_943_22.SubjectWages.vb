@@ -17,7 +17,7 @@ Partial Class PR_943_22
     ''' </summary>
     Private Sub Get943SubjestWagesInfo(datFirstDay As Date, datLastDay As Date, ByRef dblTotalWagesToSSTax As Decimal, ByRef dblTotalWagesToMedTax As Decimal, ByRef dblTotalWagesToAddHiMedTax As Decimal)
         ' Held as Object, so members such as PayType and EFICA on its items are late-bound. A
-        ' misspelled member fails only at run time and is then swallowed by the Catch.
+        ' misspelled member fails only at run time and is then shown by the Catch.
         Dim qPayInfo As Object
         Dim qAll As Object
         Dim I As Object
@@ -37,7 +37,7 @@ Partial Class PR_943_22
         ' within one calendar year.
         Dim dblSSWageLimit As Decimal = Module_TaxTables.GetEmployerSocialSecurityTaxLimit(datFirstDay.Year)
 
-        ' Any exception ends the loop silently, and the totals keep whatever earlier employees
+        ' Any exception is shown and ends the loop, and the totals keep whatever earlier employees
         ' already added.
         Try
             Dim PayInformationList = (From CheckRegister In mDB.Main_CheckRegister _
@@ -153,7 +153,7 @@ Partial Class PR_943_22
 
             Next
         Catch ex As Exception
-            'catch exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
