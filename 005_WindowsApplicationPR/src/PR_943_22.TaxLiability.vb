@@ -47,11 +47,11 @@ Partial Class PR_943_22
                         ' Employee share for the day: the SS rate applies to GM and q11, the
                         ' Medicare rate to CM and TF, and the Additional Medicare rate to BP. For
                         ' example, 1000 in q11 at an SS rate of 0.062 gives 62.
-                        AllDays = Val(Format(GM(i, k) * g_dblRateEmployeeSS, "")) + _
-                         Val(Format(q11(i, k) * g_dblRateEmployeeSS, "")) + _
-                         Val(Format(CM(i, k) * g_dblRateEmployeeMed, "")) + _
-                         Val(Format(TF(i, k) * g_dblRateEmployeeMed, "")) + _
-                         Val(Format(BP(i, k) * g_dblRateAddHiMed, ""))
+                        AllDays = GM(i, k) * g_dblRateEmployeeSS + _
+                         q11(i, k) * g_dblRateEmployeeSS + _
+                         CM(i, k) * g_dblRateEmployeeMed + _
+                         TF(i, k) * g_dblRateEmployeeMed + _
+                         BP(i, k) * g_dblRateAddHiMed
 
                         ' This is only reached for days that have values, so those days must be
                         ' real calendar dates. The string is read month first in any culture.
@@ -116,7 +116,7 @@ Partial Class PR_943_22
             TextBox440.Text = FormatNumber(FederalWT, 2)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
