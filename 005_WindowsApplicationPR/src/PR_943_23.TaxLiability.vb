@@ -52,7 +52,7 @@ Partial Class PR_943_23
                                     Val(Format(MedTips(intMonth, intDay) * g_dblRateEmployeeMed, "0.00")) + _
                                     Val(Format(AddHiMed(intMonth, intDay) * g_dblRateAddHiMed, "0.00")))
                     ' Built as month/day/year text and converted to Date; a string that is not a
-                    ' valid date throws, and the Catch below stops all remaining filling.
+                    ' valid date throws, and the Catch below shows it and stops the filling.
                     datSearch = Date.Parse(intMonth.ToString + "/" + intDay.ToString + "/" + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
                     ' Passing the same date as start and end limits the withholding to that one
                     ' day.
@@ -91,6 +91,7 @@ Partial Class PR_943_23
             TextBox440.Text = FormatNumber(dblAmount, 2)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
