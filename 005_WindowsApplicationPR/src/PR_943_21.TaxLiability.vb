@@ -56,16 +56,16 @@ Partial Friend Class PR_943_21
                         ' Each product goes through the currency format and back before summing,
                         ' so rounding applies to each part, not to the sum. Tips use the Social
                         ' Security rate and checked tips use the Medicare rate.
-                        FedLiab = CDec(Val(Format(CDec(dblEmployeeTips(intMonth, intDay)) _
-                                                    * Utility.g_dblRateEmployeeSS, "0.00")) _
-                                             + Val(Format(CDec(dblEmployeeWagesToSSTax(intMonth, intDay)) _
-                                               * Utility.g_dblRateEmployeeSS, "0.00")) _
-                                             + Val(Format(CDec(dblEmployeeCheckedTips(intMonth, intDay)) _
-                                                 * Utility.g_dblRateEmployeeMed, "0.00")) _
-                                             + Val(Format(CDec(dblEmployeeWagesToMedTax(intMonth, intDay)) _
-                                               * Utility.g_dblRateEmployeeMed, "0.00")) _
-                                             + Val(Format(CDec(dblEmployeeWagesToHiMedTax(intMonth, intDay)) _
-                                                 * Utility.g_dblRateAddHiMed, "0.00")))
+                        FedLiab = CDec(Math.Round(CDec(dblEmployeeTips(intMonth, intDay)) _
+                                                    * Utility.g_dblRateEmployeeSS, 2, MidpointRounding.AwayFromZero) _
+                                             + Math.Round(CDec(dblEmployeeWagesToSSTax(intMonth, intDay)) _
+                                               * Utility.g_dblRateEmployeeSS, 2, MidpointRounding.AwayFromZero) _
+                                             + Math.Round(CDec(dblEmployeeCheckedTips(intMonth, intDay)) _
+                                                 * Utility.g_dblRateEmployeeMed, 2, MidpointRounding.AwayFromZero) _
+                                             + Math.Round(CDec(dblEmployeeWagesToMedTax(intMonth, intDay)) _
+                                               * Utility.g_dblRateEmployeeMed, 2, MidpointRounding.AwayFromZero) _
+                                             + Math.Round(CDec(dblEmployeeWagesToHiMedTax(intMonth, intDay)) _
+                                                 * Utility.g_dblRateAddHiMed, 2, MidpointRounding.AwayFromZero))
 
                         ' This month-first string is read in the invariant culture, whatever the
                         ' machine's culture.
