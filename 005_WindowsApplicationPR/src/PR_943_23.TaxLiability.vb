@@ -46,11 +46,11 @@ Partial Class PR_943_23
                     dblTotalWagesToAddHiMedTax += Val(AddHiMed(intMonth, intDay))
                     ' Each product is rounded to cents before summing, e.g. 123.45 at a rate of
                     ' 0.062 gives 7.6539, counted as 7.65.
-                    dblSSDeposit = (Val(Format(SSWage(intMonth, intDay) * g_dblRateEmployeeSS, "0.00")) + _
-                                    Val(Format(MedWage(intMonth, intDay) * g_dblRateEmployeeSS, "0.00")) + _
-                                    Val(Format(SSTips(intMonth, intDay) * g_dblRateEmployeeMed, "0.00")) + _
-                                    Val(Format(MedTips(intMonth, intDay) * g_dblRateEmployeeMed, "0.00")) + _
-                                    Val(Format(AddHiMed(intMonth, intDay) * g_dblRateAddHiMed, "0.00")))
+                    dblSSDeposit = (Math.Round(SSWage(intMonth, intDay) * g_dblRateEmployeeSS, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(MedWage(intMonth, intDay) * g_dblRateEmployeeSS, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(SSTips(intMonth, intDay) * g_dblRateEmployeeMed, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(MedTips(intMonth, intDay) * g_dblRateEmployeeMed, 2, MidpointRounding.AwayFromZero) + _
+                                    Math.Round(AddHiMed(intMonth, intDay) * g_dblRateAddHiMed, 2, MidpointRounding.AwayFromZero))
                     ' Built as month/day/year text and converted to Date; a string that is not a
                     ' valid date throws, and the Catch below shows it and stops the filling.
                     datSearch = Date.Parse(intMonth.ToString + "/" + intDay.ToString + "/" + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
