@@ -119,11 +119,15 @@ Partial Friend Class PR_943_21
 
             strTempData = hstTblPreparer(19)
             strTempData = Trim(strTempData)
-            ' The trimmed value fills the five boxes one character each; more than five characters
-            ' throws, leaving every field after this one unfilled.
-            For i As Integer = 0 To strTempData.Length - 1
-                myTextBoxArray1(i).Text = strTempData(i).ToString
-            Next
+            ' The trimmed value fills the five boxes one character each; one longer than the
+            ' five boxes goes whole into the first.
+            If strTempData.Length > 5 Then
+                myTextBoxArray1(0).Text = strTempData
+            Else
+                For i As Integer = 0 To strTempData.Length - 1
+                    myTextBoxArray1(i).Text = strTempData(i).ToString
+                Next
+            End If
 
             TextBox443.Text = hstTblPreparer(0)
 
