@@ -165,13 +165,17 @@ Partial Class PR_943_23
             Call RetrievePreparerInformation(hashPreparerInformation)
             Me.TextBox34.Text = hashPreparerInformation(17)
             Me.TextBox35.Text = hashPreparerInformation(18)
-            ' The trimmed value fills at most five boxes. A longer value throws inside the loop,
-            ' and the Catch then leaves every later field unfilled.
+            ' The trimmed value fills the five boxes; one longer than the five boxes goes whole
+            ' into the first.
             strState = hashPreparerInformation(19)
             strState = Trim(strState)
-            For i As Integer = 0 To strState.Length - 1
-                Me.myTextBoxArray1(i).Text = strState(i).ToString
-            Next
+            If strState.Length > 5 Then
+                Me.myTextBoxArray1(0).Text = strState
+            Else
+                For i As Integer = 0 To strState.Length - 1
+                    Me.myTextBoxArray1(i).Text = strState(i).ToString
+                Next
+            End If
             Me.TextBox443.Text = hashPreparerInformation(0)
             Me.TextBox43.Text = hashPreparerInformation(2)
             ' The setup flag chooses whether the signer comes from company keys 12 and 13 or
