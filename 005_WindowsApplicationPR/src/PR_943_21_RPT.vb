@@ -69,8 +69,16 @@ Partial Friend Class PR_943_21
                 My.Computer.FileSystem.DeleteFile(FilePath_For_PDF)
             End If
             Call C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     ''' <summary>
     ''' Draws page 1: the blank form image, then each on-screen field at its control's position
@@ -89,6 +97,7 @@ Partial Friend Class PR_943_21
         Dim rectF1 As RectangleF = C1PdfDocument1.PageRectangle
         Dim drawFormat As New StringFormat
 
+        Dim MyImage As Image = Nothing
         Try
             Dim oControlBounds As System.Drawing.Rectangle = C1PictureBox1.Bounds
 
@@ -96,7 +105,6 @@ Partial Friend Class PR_943_21
             ' Control locations inside a scrolled panel move by the scroll amount, so the panel is
             ' scrolled back to the top before any location is read.
             If oControlLocation.Y < 0 Then Panel1.AutoScrollPosition = New System.Drawing.Point(0, 0)
-            Dim MyImage As Image = Nothing
             ' A page image exists only for 2021.
             Select Case g_Year
                 Case 2021
@@ -227,8 +235,8 @@ Partial Friend Class PR_943_21
 
             rectF1.Y = Output_Y + TextBox455.Location.Y * DefinedMilimeter_Y
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox455.Text, 2, False), PreDefinedFont_11, Brushes.Black, rectF1, drawFormat)
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {PreDefinedFont_11, PreDefinedFont_8, drawFormat, MyImage})
         End Try
     End Sub
 
