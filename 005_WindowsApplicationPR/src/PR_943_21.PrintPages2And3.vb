@@ -28,8 +28,9 @@ Partial Class PR_943_21
         ' Scale 3 makes this 0.713 for Y, so Y = 600 gives 427.8.
         Dim dblMil_To_Inch_y As Decimal = New Decimal(713, 0, 0, False, 3)
 
-        ' Any exception ends this page at that point with no message. The page added by NewPage
-        ' stays in the document with whatever was already drawn.
+        ' Any exception ends this page and is passed on to ActPrint_Click, which reports it and
+        ' saves no partly drawn form.
+        Dim imgBackground As System.Drawing.Image = Nothing
         Try
 
             Dim rcBounds As Rectangle = C1PictureBox2.Bounds
@@ -43,7 +44,6 @@ Partial Class PR_943_21
                 Panel2.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim imgBackground As System.Drawing.Image = Nothing
             ' The page is added before the background so the image and every mark land on this new
             ' page.
             C1PdfDocument1.NewPage()
@@ -218,7 +218,8 @@ Partial Class PR_943_21
 
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox449.Text, 2, False), printFont, System.Drawing.Brushes.Black, rectF1, strFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {printFont, printFont1, strFormat, imgBackground})
         End Try
     End Sub
 
@@ -244,8 +245,9 @@ Partial Class PR_943_21
         Dim dblMil_To_Inch_x As Decimal = New Decimal(725, 0, 0, False, 3)
         Dim dblMil_To_Inch_y As Decimal = New Decimal(713, 0, 0, False, 3)
 
-        ' Any exception ends this page at that point with no message. The page stays in the
-        ' document with whatever was already drawn.
+        ' Any exception ends this page and is passed on to ActPrint_Click, which reports it and
+        ' saves no partly drawn form.
+        Dim imgBackground As System.Drawing.Image = Nothing
         Try
 
             Dim rcBounds As Rectangle = C1PictureBox3.Bounds
@@ -257,7 +259,6 @@ Partial Class PR_943_21
                 Panel3.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim imgBackground As System.Drawing.Image = Nothing
             C1PdfDocument1.NewPage()
             If g_Year = 2021 Then
                 imgBackground = My.Resources._21_f943_3
@@ -412,7 +413,8 @@ Partial Class PR_943_21
 
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox474.Text, 2, False), printFont, System.Drawing.Brushes.Black, rectF1, strFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {printFont, printFont1, strFormat, imgBackground})
         End Try
 
     End Sub
