@@ -18,7 +18,9 @@ Partial Friend Class PR_943_21
         Dim rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim fmt As New StringFormat
 
-        ' An exception leaves the page with only what was drawn before it.
+        ' An exception is passed on to ActPrint_Click, which reports it and saves no partly drawn
+        ' form.
+        Dim img As Image = Nothing
         Try
 
             'αν το panel είναι scroll τότε το κάνει 0 για να εμφανίσει όλα τα στοιχεία 
@@ -28,7 +30,6 @@ Partial Friend Class PR_943_21
 
 
             ' start new page
-            Dim img As Image = Nothing
             Dim i As Integer
             Dim z As Integer = 0
 
@@ -37,8 +38,9 @@ Partial Friend Class PR_943_21
             'Έλεγχος για το αν είναι 2021
             If g_Year = 2021 Then img = My.Resources._20_f943a_2
 
-            ' The background image is loaded only when g_Year is 2021.
-            C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+            ' The background image is loaded only when g_Year is 2021; other years print the
+            ' figures without it.
+            If img IsNot Nothing Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             'Γράφει συμπληρωμένους τους Μήνες - αριστερή πλευρά
             fmt.LineAlignment = StringAlignment.Center
@@ -187,8 +189,8 @@ Partial Friend Class PR_943_21
             rect.Y = y_pos + 484
             C1PdfDocument1.DrawString(Replace(TextBox440.Text, "/", ""), my_font_Bold_Title, Brushes.Black, rect, fmt)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {my_font_Bold_Title, my_font_Bold_Small, fmt, img})
         End Try
     End Sub
 End Class
