@@ -31,6 +31,7 @@ Partial Class PR_943_21
         Dim stringFormat As New StringFormat()
         Dim aniScrollPos As Decimal = 0.725D
         Dim auxscrollpos As Decimal = 0.713D
+        Dim bmp As Image = Nothing
         Try
 
 
@@ -39,7 +40,6 @@ Partial Class PR_943_21
             ' A negative Y means the panel is scrolled, and this puts it back at the top.
             If A.Y < 0 Then Panel4.AutoScrollPosition = New Point(0, 0)
 
-            Dim bmp As Image = Nothing
             ' A new page is started before drawing, so each call adds one page. The form image is
             ' drawn before any text so the text lands on top of it.
             C1PdfDocument1.NewPage()
@@ -82,7 +82,8 @@ Partial Class PR_943_21
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), MyDrawFont2, Brushes.Black, rct, stringFormat)
 
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {MyDrawFont2, myFontWA, stringFormat, bmp})
         End Try
     End Sub
 
@@ -102,13 +103,13 @@ Partial Class PR_943_21
         Dim stringFormat As New StringFormat()
         Dim aniScrollPos As Decimal = 0.725D
         Dim auxscrollpos As Decimal = 0.713D
+        Dim bmp As Image = Nothing
         Try
 
             Dim bounds = C1PictureBox5.Bounds
             Dim A As Point = bounds.Location
             If A.Y < 0 Then Panel5.AutoScrollPosition = New Point(0, 0)
 
-            Dim bmp As Image = Nothing
             C1PdfDocument1.NewPage()
 
             Select Case g_Year
@@ -249,7 +250,8 @@ Partial Class PR_943_21
             rct.X = MyPosX + 468
             C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Text, ".00", ""), MyDrawFont2, Brushes.Black, rct, stringFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {MyDrawFont2, myFontWA, stringFormat, bmp})
         End Try
 
     End Sub
