@@ -110,7 +110,7 @@ Partial Friend Class PR_943_21
                 Case 2021
                     MyImage = My.Resources._21_f943_1
             End Select
-            C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)
+            If MyImage IsNot Nothing Then C1PdfDocument1.DrawImage(MyImage, C1PdfDocument1.PageRectangle)
             ' Each text is centred vertically in its 25-unit band.
             drawFormat.LineAlignment = StringAlignment.Center
             drawFormat.Alignment = StringAlignment.Near
