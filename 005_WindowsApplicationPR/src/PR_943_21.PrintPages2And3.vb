@@ -54,7 +54,7 @@ Partial Class PR_943_21
 
             ' The background covers the whole page rectangle and is drawn first so the marks are
             ' painted on top of it.
-            C1PdfDocument1.DrawImage(imgBackground, C1PdfDocument1.PageRectangle)
+            If imgBackground IsNot Nothing Then C1PdfDocument1.DrawImage(imgBackground, C1PdfDocument1.PageRectangle)
 
             ' Each text is centred vertically in a 25-high band that starts at the control's
             ' scaled Y.
@@ -264,7 +264,7 @@ Partial Class PR_943_21
                 imgBackground = My.Resources._21_f943_3
             End If
 
-            C1PdfDocument1.DrawImage(imgBackground, C1PdfDocument1.PageRectangle)
+            If imgBackground IsNot Nothing Then C1PdfDocument1.DrawImage(imgBackground, C1PdfDocument1.PageRectangle)
 
             strFormat.LineAlignment = StringAlignment.Center
             strFormat.Alignment = StringAlignment.Near
