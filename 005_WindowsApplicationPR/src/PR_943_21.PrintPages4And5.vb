@@ -50,7 +50,7 @@ Partial Class PR_943_21
             End Select
             ' The image is stretched over the whole page rectangle so the fixed offsets below
             ' match the scanned form.
-            C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+            If bmp IsNot Nothing Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 
             ' Centering in a 25-point-high box puts each line's middle 12.5 points below rct.Y.
             stringFormat.LineAlignment = StringAlignment.Center
@@ -116,7 +116,7 @@ Partial Class PR_943_21
                 Case 2021
                     bmp = My.Resources._20_f943a_1
             End Select
-            C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+            If bmp IsNot Nothing Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 
             stringFormat.LineAlignment = StringAlignment.Center
             stringFormat.Alignment = StringAlignment.Near
