@@ -65,13 +65,21 @@ Partial Friend Class PR_943_22
         Finally
             If System.IO.File.Exists(strFileName) = True Then My.Computer.FileSystem.DeleteFile(strFileName)
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
 
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
     ''' <summary>
     ''' Draws page 1 by mapping each control's position on the form to a point on the PDF page. If
-    ''' anything here throws, the rest of page 1 is skipped silently, but the caller still goes on
-    ''' to the later pages.
+    ''' anything here throws, the error is passed on to ActPrint_Click, which reports it and saves
+    ''' no partly drawn form.
     ''' </summary>
     Private Sub PrintPage_1()
         Dim MyFONT7 As New Font("Arial", 11)
@@ -90,6 +98,7 @@ Partial Friend Class PR_943_22
         oPoint1 = New Decimal(725, 0, 0, False, 3)
         oPoint2 = New Decimal(713, 0, 0, False, 3)
 
+        Dim MyImage As Image = Nothing
         Try
 
             ' Scrolling the panel moves its child controls, so their Location values would include
@@ -100,7 +109,6 @@ Partial Friend Class PR_943_22
             End If
 
             'Page1 image
-            Dim MyImage As Image = Nothing
             ' The background scan is chosen by g_Year. Only 2022 has a case here.
             Select Case g_Year
                 Case 2022
@@ -262,8 +270,8 @@ Partial Friend Class PR_943_22
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox455.Text, 2, False), MyFONT7, Brushes.Black, myRect, fmt)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {MyFONT7, MyFONT6, fmt, MyImage})
         End Try
 
     End Sub
