@@ -24,8 +24,9 @@ Partial Class PR_943_22
         ' image.
         tenX = 725.0D * 0.001D
         tenY = 713.0D * 0.001D
-        ' Any exception ends this page without notice. The page and whatever was already drawn on
-        ' it stay in the document.
+        ' Any exception ends this page and is passed on to ActPrint_Click, which reports it and
+        ' saves no partly drawn form.
+        Dim img As Drawing.Image = Nothing
         Try
             Dim cpbrect As Rectangle = C1PictureBox2.Bounds
             ' A negative top on the picture box means Panel2 is scrolled. Resetting the scroll
@@ -35,7 +36,6 @@ Partial Class PR_943_22
                 Panel2.AutoScrollPosition = New Drawing.Point(0, 0)
             End If
 
-            Dim img As Drawing.Image = Nothing
             C1PdfDocument1.NewPage()
             ' Only 2022 loads an image here. Another year needs its own Case with that year's
             ' resource.
@@ -140,7 +140,8 @@ Partial Class PR_943_22
             rect.Y = toY + (TextBox449.Location.Y * tenY)
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox449.Text, 2, False), pfont, Brushes.Black, rect, sf)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {pfont, pfont3, sf, img})
         End Try
     End Sub
     ''' <summary>
@@ -162,13 +163,13 @@ Partial Class PR_943_22
         sf = New StringFormat
         tenX = 725.0D * 0.001D
         tenY = 713.0D * 0.001D
+        Dim img As Drawing.Image = Nothing
         Try
             Dim cpbrect As Rectangle = C1PictureBox3.Bounds
             If cpbrect.Location.Y < 0 Then
                 Panel3.AutoScrollPosition = New Drawing.Point(0, 0)
             End If
 
-            Dim img As Drawing.Image = Nothing
             C1PdfDocument1.NewPage()
             Select Case g_Year
                 Case 2022
@@ -264,7 +265,8 @@ Partial Class PR_943_22
             rect.Y = toY + (TextBox474.Location.Y * tenY)
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox474.Text, 2, False), pfont, Brushes.Black, rect, sf)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {pfont, pfont3, sf, img})
         End Try
     End Sub
 End Class
