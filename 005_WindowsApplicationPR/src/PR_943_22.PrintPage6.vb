@@ -207,8 +207,8 @@ Partial Class PR_943_22
             ' Only the amount shown on screen prints, with the label word removed.
             C1PdfDocument1.DrawString(Replace(TextBox440.Text, "أجمالي", ""), myFont, Brushes.Black, rc, sf)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {myFont, myTitleFont, sf, img})
         End Try
 
     End Sub
