@@ -45,13 +45,13 @@ Partial Class PR_943_22
 
         PrintCharY = 0.713D
 
+        Dim img As Image = Nothing
         Try
 
             If C1PictureBox4.Bounds.Location.Y < 0 Then
                 Panel4.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim img As Image = Nothing
 
             C1PdfDocument1.NewPage()
 
@@ -105,8 +105,8 @@ Partial Class PR_943_22
 
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), fontText, Brushes.Black, PrintRect, strFormat)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {fontText, fontData, strFormat, img})
         End Try
 
     End Sub
@@ -138,13 +138,13 @@ Partial Class PR_943_22
         PrintCharY = 0.713D
 
 
+        Dim img As Image = Nothing
         Try
 
             If C1PictureBox5.Bounds.Location.Y < 0 Then
                 Panel5.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim img As Image = Nothing
 
             C1PdfDocument1.NewPage()
 
@@ -332,8 +332,8 @@ Partial Class PR_943_22
 
             C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Text, " лв.", ""), fontText, Brushes.Black, PrintRect, strFormat)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {fontText, fontData, strFormat, img})
         End Try
 
     End Sub
