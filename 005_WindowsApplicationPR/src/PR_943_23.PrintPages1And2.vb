@@ -43,11 +43,19 @@ Partial Friend Class PR_943_23
             ' skips the delete when Save never created the file.
             If File.Exists(strFilename) Then My.Computer.FileSystem.DeleteFile(strFilename)
             Me.C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
     ''' <summary>
     ''' Draws page 1: the form image, then every field at its on-screen position scaled into PDF
-    ''' coordinates. Errors never reach the caller's message box.
+    ''' coordinates. Errors are passed on to the caller, which reports them and saves no PDF.
     ''' </summary>
     Private Sub PrintPage_1()
         Dim PdfFont As New System.Drawing.Font("標楷體", 11)
@@ -209,10 +217,8 @@ Partial Friend Class PR_943_23
             RectFPdf.Y = PdfTop + TextBox455.Location.Y * Row
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox455.Text, 2, False), PdfFont, System.Drawing.Brushes.Black, RectFPdf, StrFmtPdf)
 
-        Catch ex As Exception
-            ' Any error stops this page silently. Fields after the failure are missing, and the
-            ' caller still saves and shows the PDF.
-            Return
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {PdfFont, PdfFont_Report, StrFmtPdf, ImgPdf})
         End Try
 
     End Sub
@@ -358,10 +364,8 @@ Partial Friend Class PR_943_23
             RectFPdf.Y = PdfTop + TextBox447.Location.Y * Row
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox447.Text, 2, False), PdfFont, System.Drawing.Brushes.Black, RectFPdf, StrFmtPdf)
 
-        Catch ex As Exception
-            ' Same rule as page 1: an error ends this page silently and printing continues with
-            ' the next page.
-            Return
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {PdfFont, PdfFont_Report, StrFmtPdf, ImgPdf})
         End Try
 
     End Sub
