@@ -26,6 +26,7 @@ Partial Friend Class PR_943_23
         Dim myNumber As Decimal = 0.725D
         Dim myNumber2 As Decimal = 0.713D
 
+        Dim mapImage As System.Drawing.Image = Nothing
         Try
             Dim bounds As Rectangle = C1PictureBox5.Bounds
             Dim pt As System.Drawing.Point = bounds.Location
@@ -34,7 +35,6 @@ Partial Friend Class PR_943_23
             If pt.Y < 0 Then
                 Panel5.AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
-            Dim mapImage As System.Drawing.Image = Nothing
             ' A new page is started so this page's content does not overwrite earlier pages.
             C1PdfDocument1.NewPage()
 
@@ -195,7 +195,8 @@ Partial Friend Class PR_943_23
             C1PdfDocument1.DrawString(Replace(TotalMounths_2(5).Text, "Total", ""), MyFont2, Brushes.Black, myRect, myFormat)
             myRect.X = Xoffset + 468
             C1PdfDocument1.DrawString(Replace(TotalMounths_2(6).Text, "Total", ""), MyFont2, Brushes.Black, myRect, myFormat)
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {MyFont2, MyFont2x, myFormat, mapImage})
         End Try
     End Sub
 End Class
