@@ -160,8 +160,8 @@ Partial Friend Class PR_943_23
             target.Y = CSng(x + 484)
             C1PdfDocument1.DrawString(Replace(TextBox440.Text, "E", ""), new_Font, Brushes.Black, target, str)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {new_Font, Arial10, str, img})
         End Try
 
     End Sub
