@@ -42,6 +42,7 @@ Partial Friend Class PR_943_23
         ' Change both factors together with the background image.
         Dim vertical_Multiplier As Decimal = New Decimal(713, 0, 0, False, 3)
 
+        Dim objImage As Image = Nothing
         Try
 
             rec = C1PictureBox3.Bounds
@@ -53,7 +54,6 @@ Partial Friend Class PR_943_23
                 Panel3.AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
 
-            Dim objImage As Image = Nothing
 
             ' The new page must exist before the background and text are drawn, or they land on
             ' the previous page.
@@ -176,8 +176,8 @@ Partial Friend Class PR_943_23
             rectPrintingArea.Y = Convert.ToSingle(New Decimal(intPageTopMargin) + New Decimal(TextBox472.Location.Y) * vertical_Multiplier)
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox472.Text, 2, False), ctrlfont, Brushes.Black, rectPrintingArea, sfAlignLeft)
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {ctrlfont, fntSize8, sfAlignLeft, objImage})
         End Try
 
     End Sub
@@ -206,6 +206,7 @@ Partial Friend Class PR_943_23
         Dim horizontal_Multiplier As Decimal = New Decimal(725, 0, 0, False, 3)
         Dim vertical_Multiplier As Decimal = New Decimal(713, 0, 0, False, 3)
 
+        Dim objImage As Image = Nothing
         Try
 
             rec = C1PictureBox4.Bounds
@@ -216,7 +217,6 @@ Partial Friend Class PR_943_23
             End If
 
 
-            Dim objImage As Image = Nothing
 
             C1PdfDocument1.NewPage() ' add new page
             If Utility.g_Year = 2023 Then
@@ -265,8 +265,8 @@ Partial Friend Class PR_943_23
             C1PdfDocument1.DrawString(ConvertPrintingAmount(TextBox153.Text, 2, False), ctrlfont, Brushes.Black, rectPrintingArea, sfAlignLeft)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {ctrlfont, fntSize8, sfAlignLeft, objImage})
         End Try
     End Sub
 #End Region
