@@ -127,12 +127,11 @@ Partial Class PR_940_23
                 myTextBoxArray7(4).Text = FormatNumber(CDec(myTextBoxArray7(0).Text) + CDec(myTextBoxArray7(1).Text) + CDec(myTextBoxArray7(2).Text) + CDec(myTextBoxArray7(3).Text), 2)
 
 
-                ' If the rounded quarters sum to less than TextBox24, the shortfall goes into the
+                ' If the rounded quarters sum differs from TextBox24, the difference goes into the
                 ' fourth quarter so the quarters match the total. For example, a 500.00 total
-                ' against quarters summing to 420.00 adds 80.00 to quarter four. A larger quarter
-                ' sum is left as is.
+                ' against quarters summing to 420.00 adds 80.00 to quarter four.
                 If CDec(TextBox24.Text) <> CDec(myTextBoxArray7(4).Text) Then
-                    If CDec(TextBox24.Text) > CDec(myTextBoxArray7(4).Text) Then
+                    If CDec(TextBox24.Text) <> CDec(myTextBoxArray7(4).Text) Then
                         myTextBoxArray7(3).Text = FormatNumber(CDec(myTextBoxArray7(3).Text) + (CDec(TextBox24.Text) - CDec(myTextBoxArray7(4).Text)), 2)
                         myTextBoxArray7(4).Text = TextBox24.Text
                     End If
