@@ -172,9 +172,9 @@ Partial Friend Class PR_943_25
             If Len(strInfo) Then
                 strInfo = Trim(strInfo)
                 strInfo = Replace(strInfo, "-", "")
-                ' With hyphens removed, the EIN can be at most nine characters. A longer value
-                ' throws inside the Try, and every field after this point stays unfilled.
-                For i As Integer = 0 To strInfo.Length - 1
+                ' With hyphens removed, each EIN character goes into one of the nine boxes;
+                ' characters beyond the ninth are not shown.
+                For i As Integer = 0 To Math.Min(strInfo.Length, myTextBoxArray0.Length) - 1
                     myTextBoxArray0(i).Text = strInfo.Chars(i).ToString
                 Next
             End If
@@ -213,11 +213,14 @@ Partial Friend Class PR_943_25
             ' VB Trim turns Nothing into an empty string, so a missing middle name leaves its
             ' boxes blank.
             strInfo = Trim(strInfo)
-            ' More than five characters throws here, and the rest of the preparer details are
-            ' skipped.
-            For i As Integer = 0 To strInfo.Length - 1
-                Me.myTextBoxArray1(i).Text = strInfo.Chars(i).ToString
-            Next
+            ' One longer than the five boxes goes whole into the first.
+            If strInfo.Length > 5 Then
+                Me.myTextBoxArray1(0).Text = strInfo
+            Else
+                For i As Integer = 0 To strInfo.Length - 1
+                    Me.myTextBoxArray1(i).Text = strInfo.Chars(i).ToString
+                Next
+            End If
             TextBox443.Text = _hsPreparerInformation(PreparerInfoType.Preparer_SSN)
             TextBox43.Text = _hsPreparerInformation(PreparerInfoType.Preparer_PTIN)
             ' A setup flag decides whether the firm name comes from the company record or the
