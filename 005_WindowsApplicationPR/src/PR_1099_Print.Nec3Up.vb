@@ -44,14 +44,19 @@ Partial Friend Class PR_1099_Print
             Case 2021
                 img = My.Resources.f1099nec_3_21
         End Select
+        ' The document reads the image until Print_1099_Nec has saved it.
+        m_PrintResources.Add(img)
 
         ' This background serves the first record. Later records redraw it after NewPage.
-        C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+        If img IsNot Nothing Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
         rectClip = C1PdfDocument1.PageRectangle
         sf = New StringFormat
+        ' The document reads the font and format until Print_1099_Nec has saved it.
+        m_PrintResources.AddRange(New IDisposable() {MyFont, sf})
 
         Dim SecurityManager As New MainSecurityManager()
+        Dim dbContext As MyDatabaseContext = Nothing
 
         Try
             Dim obj_1099 As Object
@@ -65,7 +70,7 @@ Partial Friend Class PR_1099_Print
             sf.Alignment = StringAlignment.Near
 
             ' One context serves every lookup in the run.
-            Dim dbContext As New MyDatabaseContext(g_strConnectionString)
+            dbContext = New MyDatabaseContext(g_strConnectionString)
             rectClip = New RectangleF(x, y, 1000, 25)
             ii_1099ID = 0
             For i = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1
@@ -95,7 +100,7 @@ Partial Friend Class PR_1099_Print
                             II_rec = 0
                             C1PdfDocument1.NewPage()
                             rectClip = New RectangleF(x, y, 1000, 25)
-                            C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+                            If img IsNot Nothing Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                         End If
 
                         ' With II_rec at 0 this row sits at y + 17.
@@ -373,11 +378,11 @@ Partial Friend Class PR_1099_Print
                         rectClip.X = x + 45
                         rectClip.Y = y + 220 + (Above_start * 1)
                         C1PdfDocument1.DrawString(obj_employ.EmpID, MyFont, Brushes.Black, rectClip, sf)
-                    End If
 
-                    ' II_rec advances for every Main_1099 row found, even when no employee
-                    ' matched. The following record then starts a new page.
-                    II_rec += 1
+                        ' II_rec advances only for a record drawn, so a record with no matching
+                        ' employee leaves no page. The following record then starts a new page.
+                        II_rec += 1
+                    End If
                 End If
             Next
 
@@ -385,6 +390,8 @@ Partial Friend Class PR_1099_Print
             ' Any exception ends the whole run at the current record. Pages drawn up to that point
             ' stay in the document.
             MsgBox("PrintForm : " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            If dbContext IsNot Nothing Then dbContext.Dispose()
         End Try
     End Sub
 End Class

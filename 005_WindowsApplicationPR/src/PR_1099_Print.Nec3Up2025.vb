@@ -29,6 +29,7 @@ Partial Class PR_1099_Print
 
         If Utility.g_Year = 2025 Then
             imageBack = Image.FromFile(g_strPayrollImagePath + eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(410962))
+            m_PrintResources.Add(imageBack)
         End If
 
         C1PdfDocument1.DrawImage(imageBack, C1PdfDocument1.PageRectangle)
@@ -36,7 +37,10 @@ Partial Class PR_1099_Print
         Dim rect = C1PdfDocument1.PageRectangle
 
         Dim sf As New StringFormat()
+        ' The document reads the font and format until Print_1099_Nec has saved it.
+        m_PrintResources.AddRange(New IDisposable() {lf_font, sf})
         Dim sm As New MainSecurityManager
+        Dim dc As MyDatabaseContext = Nothing
         Try
             Dim checkid As Long
             sf.LineAlignment = StringAlignment.Center
@@ -44,7 +48,7 @@ Partial Class PR_1099_Print
             ' 17 puts the text's centre line at y + 29.5.
             sf.Alignment = StringAlignment.Near
 
-            Dim dc = New MyDatabaseContext(Utility.g_strConnectionString)
+            dc = New MyDatabaseContext(Utility.g_strConnectionString)
 
 
             ' All positions below are offsets from x and y, with each field drawn in a 1000 by
@@ -125,7 +129,7 @@ Partial Class PR_1099_Print
                         'row2
                         rect.X = x + 488
                         rect.Y = y + 130 + (ldc_block * n)
-                        ls_name = IIf(q.CHK = "False", q.CHK, "")
+                        ls_name = IIf(q.CHK = "True", "X", "")
                         C1PdfDocument1.DrawString(ls_name, lf_font, System.Drawing.Brushes.Black, rect, sf)
 
                         'row3
@@ -253,7 +257,7 @@ Partial Class PR_1099_Print
                         'row2
                         rect.X = x + 488
                         rect.Y = y + 130 + (ldc_block * 1)
-                        ls_name = IIf(q.CHK = "False", q.CHK, "")
+                        ls_name = IIf(q.CHK = "True", "X", "")
                         C1PdfDocument1.DrawString(ls_name, lf_font, System.Drawing.Brushes.Black, rect, sf)
 
                         'row3
@@ -334,6 +338,8 @@ Partial Class PR_1099_Print
             ' Any failure stops the whole loop after a message. Pages already drawn stay in
             ' C1PdfDocument1.
             MsgBox("Error: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            If dc IsNot Nothing Then dc.Dispose()
         End Try
     End Sub
 

@@ -172,10 +172,14 @@ Partial Friend Class PR_940_20
             Temp = hstprepare(19)
             Temp = Trim(Temp)
             ' Trim turns a missing value into an empty string, so the loop simply does nothing.
-            ' More than five characters throws into the Catch.
-            For step01 As Integer = 0 To Temp.Length - 1
-                myTextBoxArray4(step01).Text = Temp(step01).ToString
-            Next
+            ' A value longer than the five boxes goes whole into the first box, as PR_941_21 does.
+            If Temp.Length > myTextBoxArray4.Length Then
+                myTextBoxArray4(0).Text = Temp
+            Else
+                For step01 As Integer = 0 To Temp.Length - 1
+                    myTextBoxArray4(step01).Text = Temp(step01).ToString
+                Next
+            End If
 
 
             ' Signer fields come from the company record or the preparer record, depending on the
@@ -222,7 +226,7 @@ Partial Friend Class PR_940_20
             dteStart = New Date(g_Year, 1, 1)
             dteEnd = New Date(g_Year, 12, 31)
             ' The lines that follow parse TextBox57, TextBox58 and TextBox28, so these must hold
-            ' numbers. Any exception ends the method without a message, leaving later boxes as
+            ' numbers. Any exception ends the method with a message, leaving later boxes as
             ' they were.
             Get940SubjestWagesInformation(dteStart, dteEnd)
             'net taxable payroll
@@ -261,9 +265,9 @@ Partial Friend Class PR_940_20
                         strState = listState(j)
 
                         For i = 0 To strState.Length - 1
-                            ' Each matching row overwrites the two state-code boxes, so the code
-                            ' of the last matching row is what remains. A code longer than two
-                            ' characters throws.
+                            ' The first matching row fills the two state-code boxes; a later
+                            ' matching row clears them and ticks the multi-state box. A code
+                            ' longer than two characters throws.
                             myTextBoxArray0(i).Text = strState(i).ToString
                         Next
                     Else
@@ -271,6 +275,7 @@ Partial Friend Class PR_940_20
                         myTextBoxArray0(1).Text = ""
                         CheckBox1.Checked = True
                     End If
+                    blnDepartmentAlreadyCharged = True
                     ' Wages are rounded to cents before the rate is applied; empty or non-numeric
                     ' text throws.
                     dblTotal = CDec(FormatNumber(Me.myTextBoxArray3(j).Text, 2))
@@ -333,12 +338,11 @@ Partial Friend Class PR_940_20
                
                 myTextBoxArray7(4).Text = FormatNumber(Decimal.Add(Decimal.Add(Decimal.Add(Decimal.Parse(Me.myTextBoxArray7(0).Text), Decimal.Parse(Me.myTextBoxArray7(1).Text)), Decimal.Parse(Me.myTextBoxArray7(2).Text)), Decimal.Parse(Me.myTextBoxArray7(3).Text)), 2)
                 ' Each quarter is rounded on its own, and the credit reduction inside TextBox24 is
-                ' not spread over the quarters, so the quarterly sum can fall short of the total.
-                ' The shortfall goes into the fourth quarter. For example, a total of 500.40
-                ' against quarters of 100.10 each (400.40) makes the fourth quarter 200.10. A
-                ' quarterly sum above the total is left unchanged.
+                ' not spread over the quarters, so the quarterly sum can differ from the total.
+                ' Any difference goes into the fourth quarter. For example, a total of 500.40
+                ' against quarters of 100.10 each (400.40) makes the fourth quarter 200.10.
                 If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
-                    If Decimal.Parse(TextBox24.Text) > Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
+                    If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
                         Me.myTextBoxArray7(3).Text = FormatNumber(Decimal.Add(Decimal.Parse(Me.myTextBoxArray7(3).Text), Decimal.Subtract(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text))), 2)
 
                         Me.myTextBoxArray7(4).Text = TextBox24.Text
@@ -377,6 +381,7 @@ Partial Friend Class PR_940_20
             End If
 
         Catch ex As Exception
+            MsgBox(gstr_MSG_Abnormal_Ending & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub

@@ -96,7 +96,7 @@ Partial Class PR_941_21
             TextBox240.Text = FormatNumber(ToDecimal(TextBox238.Text) - ToDecimal(TextBox239.Text), 2)
 
 
-            TextBox241.Text = IIf(ToDecimal(TextBox242.Text) > ToDecimal(TextBox239.Text), TextBox239.Text, TextBox242.Text)
+            TextBox241.Text = IIf(ToDecimal(TextBox237.Text) > ToDecimal(TextBox240.Text), TextBox240.Text, TextBox237.Text)
 
             TextBox242.Text = FormatNumber(ToDecimal(TextBox237.Text) - ToDecimal(TextBox241.Text), 2)
 
@@ -286,6 +286,7 @@ Partial Class PR_941_21
         C1PdfDocument1.Clear()
         Dim strFileOutputPath As String
         Dim blnCheckCustomerType As Boolean
+        Dim blnPrinted As Boolean = False
         ' g_strDatabasePath must end with a path separator, since the file name is appended
         ' directly.
         strFileOutputPath = g_strDatabasePath & g_strMyCompanyID & "941form.pdf"
@@ -308,6 +309,7 @@ Partial Class PR_941_21
             End If
 
             C1PdfDocument1.Save(strFileOutputPath)
+            blnPrinted = True
             ' The Finally block deletes this file as soon as this call returns, so the PDF only
             ' exists while the call is running.
             StartAndWaitProcess(strFileOutputPath)
@@ -320,17 +322,26 @@ Partial Class PR_941_21
                 My.Computer.FileSystem.DeleteFile(strFileOutputPath)
             End If
             C1PdfDocument1.Clear()
-            ' This runs in Finally, so the filing prompt appears even when printing failed.
-            If blnCheckCustomerType = True Then
-                Dim objFlag As New ErrorForm
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
+            ' The filing prompt appears only when the report was saved.
+            If blnCheckCustomerType = True AndAlso blnPrinted Then
+                Using objFlag As New ErrorForm
                 objFlag.g_blnFlagYes = True
                 objFlag.g_strTextMSG = "Do you want to create a file to send to the IRS?"
                 If objFlag.ShowDialog = DialogResult.Yes Then
                     Create941InformationFile(g_Year, g_Quarter)
                 End If
+                End Using
             End If
         End Try
     End Sub
+
+    ' The images, fonts and formats the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 #End Region
 

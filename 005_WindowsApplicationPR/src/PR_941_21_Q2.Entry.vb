@@ -190,6 +190,7 @@ Partial Class PR_941_21_Q2
         strFileName = strPDFFilePath & "941_21_Q2.pdf"
 
         Dim blnCheckFlag As Boolean = IIf(Mid(g_strCustomerModules, 13, 1) = "1", True, False)
+        Dim blnPrinted As Boolean = False
 
         Try
 
@@ -208,6 +209,7 @@ Partial Class PR_941_21_Q2
             End If
 
             C1PdfDocument1.Save(strFileName)
+            blnPrinted = True
 
             ' This waits for the viewer to exit, so the delete below runs only after the PDF is
             ' closed.
@@ -220,17 +222,26 @@ Partial Class PR_941_21_Q2
             If System.IO.File.Exists(strFileName) Then My.Computer.FileSystem.DeleteFile(strFileName)
 
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
 
-            ' This is in Finally, so the electronic-file offer appears even when printing failed.
-            If blnCheckFlag Then
-                Dim frm = New ErrorForm
+            ' The electronic-file offer appears only when the report was saved.
+            If blnCheckFlag AndAlso blnPrinted Then
+                Using frm As New ErrorForm
                 frm.g_blnFlagYes = True
                 frm.g_strTextMSG = "本次報表已列印完畢" & vbCrLf & "是否需要輸出電子檔 ?"
                 If frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
                     Create941InformationFile(g_Year, g_Quarter)
                 End If
+                End Using
             End If
         End Try
 
     End Sub
+
+    ' The images, fonts and formats the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 End Class

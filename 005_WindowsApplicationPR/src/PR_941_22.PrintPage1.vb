@@ -23,8 +23,8 @@ Partial Friend Class PR_941_22
     ''' <summary>
     ''' Draws page one of the return into C1PdfDocument1. It puts down the form image first, then
     ''' writes each control's text at that control's on-screen location, scaled to page units. If
-    ''' any step throws, drawing stops there, fields not yet drawn are left blank and no error
-    ''' reaches the caller.
+    ''' any step throws, drawing stops there and the error goes to ActPrint_Click, which reports it
+    ''' and saves no form.
     ''' </summary>
     Private Sub PrintPage_1()
         Dim NewF As New Font(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(559252), 11)
@@ -40,10 +40,10 @@ Partial Friend Class PR_941_22
         ' moves where its value prints.
         Dim vcontrolX As Decimal = 7.25D
         Dim vcontrolY As Decimal = 7.13D
+        Dim img1 As Image = Nothing
 
         Try
 
-            Dim img1 As Image = Nothing
             ' A scrolled panel shifts the Location of its child controls, so the scroll is reset
             ' to the top before any Location is read. Only a negative Y triggers the reset, so a
             ' horizontal scroll is left as it is.
@@ -262,7 +262,8 @@ Partial Friend Class PR_941_22
             C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox193.Text, 2, True), NewF, Brushes.Black, Rectf, sf)
 
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img1, NewF, NewF1})
         End Try
     End Sub
 

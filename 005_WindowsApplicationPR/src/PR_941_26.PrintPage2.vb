@@ -32,7 +32,7 @@ Partial Friend Class PR_941_26
     ''' <summary>
     ''' Adds one PDF page and fills it from the form. The form image goes first, then each field is
     ''' placed at its on-screen position scaled to the page. Any exception ends the drawing early
-    ''' with no message, but the page added by NewPage stays in the document.
+    ''' and is passed on to ActPrint_Click, which reports it and saves no partly drawn form.
     ''' </summary>
     Private Sub PrintPage_2()
         '20140121 
@@ -49,6 +49,7 @@ Partial Friend Class PR_941_26
 
         Dim rectF1 As RectangleF = Me.C1PdfDocument1.PageRectangle
         Dim objStringFormat As StringFormat = New StringFormat()
+        Dim imageSignature3 As Image = Nothing
 
         Try
             ' Control Locations are read below as page positions. If the panel is scrolled, they
@@ -58,16 +59,12 @@ Partial Friend Class PR_941_26
                 Me.Panel2.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim imageSignature3 As Image = Nothing
-
-            ' The page exists from here on. An error in any later step still leaves this page in
-            ' the PDF, holding whatever was drawn before the error.
+            ' The page exists from here on.
             Me.C1PdfDocument1.NewPage()
 
 
             ' Only 2026 and 2027 choose an image. Any other year leaves imageSignature3 as
-            ' Nothing. Image.FromFile throws if the file is missing, which skips straight to the
-            ' empty Catch.
+            ' Nothing. Image.FromFile throws if the file is missing, which ends the page there.
             Select Case Utility.g_Year
                 Case 2026   '20140128
                     imageSignature3 = Image.FromFile(Utility.g_strPayrollImagePath & "PR_D_2013_922_p2.png")
@@ -272,8 +269,8 @@ Partial Friend Class PR_941_26
             Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(Me.TextBox34.Text, 2, False), fntDynamic_Small_Ver1, Brushes.Black, rectF1, objStringFormat)
 
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {imageSignature3, objStringFormat, fntDynamic_Small, fntDynamic_Small_Ver1})
         End Try
     End Sub
 

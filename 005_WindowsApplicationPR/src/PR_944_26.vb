@@ -41,10 +41,8 @@ Partial Class PR_944_26
                 CompanyName = Replace(CompanyName, " ", "")
 
                 '---filling for mCopanyName for formating box 1
-                For index As Integer = 0 To CompanyName.Length - 1
-                    ' There are nine boxes, so the name needs at most nine non-space characters. A
-                    ' longer name raises an error that goes to the Catch below, and the remaining
-                    ' fields are not filled.
+                For index As Integer = 0 To Math.Min(CompanyName.Length, myTextBoxArray1.Length) - 1
+                    ' There are nine boxes; non-space characters beyond the ninth are not shown.
                     Me.myTextBoxArray1(index).Text = CompanyName(index).ToString
                 Next
 
@@ -74,10 +72,15 @@ Partial Class PR_944_26
             CompanyName = hstbPreparer.Item(19)
             CompanyName = Trim(CompanyName)
             ' Unlike the company name, only the outer spaces are trimmed here. Every character,
-            ' including inner spaces, fills the five boxes in myTextBoxArray4.
-            For index As Integer = 0 To CompanyName.Length - 1
-                Me.myTextBoxArray4(index).Text = CompanyName(index).ToString
-            Next
+            ' including inner spaces, fills the five boxes in myTextBoxArray4; a value longer than
+            ' the five boxes goes whole into the first.
+            If CompanyName.Length > 5 Then
+                Me.myTextBoxArray4(0).Text = CompanyName
+            Else
+                For index As Integer = 0 To CompanyName.Length - 1
+                    Me.myTextBoxArray4(index).Text = CompanyName(index).ToString
+                Next
+            End If
 
             ' The signer comes from company items 12 to 14 when the setup flag is on, otherwise
             ' from preparer items 20 to 22.
@@ -157,7 +160,7 @@ Partial Class PR_944_26
             '5b Taxes before adjustments  (add lines 2 and 4).  
 
             GetTaxLiability(dtmFirstDay, dtmLastDay)
-            If Decimal.Parse(TextBox69.Text) <> Decimal.Parse(TextBox71.Text) Then
+            If TextBox69.Text <> "" AndAlso Decimal.Parse(TextBox69.Text) <> Decimal.Parse(TextBox71.Text) Then
 
                 TextBox22.Text = FormatNumber(Decimal.Parse(TextBox69.Text) - Decimal.Parse(TextBox21.Text), 2)
             End If
@@ -198,11 +201,11 @@ Partial Class PR_944_26
 
                         ' Each part is rounded to cents before the parts are added, so two parts
                         ' of 1.004 give 1.00 + 1.00 = 2.00 rather than 2.01.
-                        sglFicaAmt = (Val(Format(CDec(arrHearnAmt(intMonth, intDay)) * m_dblRate4, "0.00")) + _
-                           Val(Format(CDec(arrFicaMedicareAmt(intMonth, intDay)) * m_dblRate4, "0.00")) + _
-                           Val(Format(CDec(arrFicaSocSecAmt(intMonth, intDay)) * m_dblRate5, "0.00")) + _
-                           Val(Format(CDec(arrFwtAmt(intMonth, intDay)) * m_dblRate5, "0.00")) + _
-                           Val(Format(CDec(arrAdditionalMedTaxAmt(intMonth, intDay)) * m_dblRate3, "0.00")))
+                        sglFicaAmt = (Math.Round(CDec(arrHearnAmt(intMonth, intDay)) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrFicaMedicareAmt(intMonth, intDay)) * m_dblRate4, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrFicaSocSecAmt(intMonth, intDay)) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrFwtAmt(intMonth, intDay)) * m_dblRate5, 2, MidpointRounding.AwayFromZero) + _
+                           Math.Round(CDec(arrAdditionalMedTaxAmt(intMonth, intDay)) * m_dblRate3, 2, MidpointRounding.AwayFromZero))
 
                         ' This month-day-year text is parsed in the invariant culture.
                         datTempDate = Date.Parse(intMonth.ToString + "-" + intDay.ToString + "-" + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
@@ -227,7 +230,7 @@ Partial Class PR_944_26
             TextBox69.Text = FormatNumber(sglTotalQuaterly, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub GetMounthCollections()
@@ -333,7 +336,15 @@ Partial Class PR_944_26
             ' The PDF is removed once StartAndWaitProcess returns, and also after a failure.
             If File.Exists(strFileSource) Then : My.Computer.FileSystem.DeleteFile(strFileSource) : End If
             C1PdfDocument1.Clear()
+            For Each d As IDisposable In m_PrintResources
+                If d IsNot Nothing Then d.Dispose()
+            Next
+            m_PrintResources.Clear()
         End Try
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class
