@@ -416,6 +416,10 @@ Public Class TaxFormTests
                 open.Add(t.Name)
                 frm.Dispose()
             End If
+            ' The fonts of the return and of its messages are let go here, on this thread, not by
+            ' the finalizer while the next return draws.
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
         Next
         Assert.Empty(open)
     End Sub
