@@ -342,11 +342,9 @@ Partial Friend Class PR_940_20
                 ' Any difference goes into the fourth quarter. For example, a total of 500.40
                 ' against quarters of 100.10 each (400.40) makes the fourth quarter 200.10.
                 If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
-                    If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(Me.myTextBoxArray7(4).Text) Then
-                        Me.myTextBoxArray7(3).Text = FormatNumber(Decimal.Add(Decimal.Parse(Me.myTextBoxArray7(3).Text), Decimal.Subtract(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text))), 2)
+                    Me.myTextBoxArray7(3).Text = FormatNumber(Decimal.Add(Decimal.Parse(Me.myTextBoxArray7(3).Text), Decimal.Subtract(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text))), 2)
 
-                        Me.myTextBoxArray7(4).Text = TextBox24.Text
-                    End If
+                    Me.myTextBoxArray7(4).Text = TextBox24.Text
                 End If
 
             End If

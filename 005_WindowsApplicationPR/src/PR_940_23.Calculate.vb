@@ -131,10 +131,8 @@ Partial Class PR_940_23
                 ' fourth quarter so the quarters match the total. For example, a 500.00 total
                 ' against quarters summing to 420.00 adds 80.00 to quarter four.
                 If CDec(TextBox24.Text) <> CDec(myTextBoxArray7(4).Text) Then
-                    If CDec(TextBox24.Text) <> CDec(myTextBoxArray7(4).Text) Then
-                        myTextBoxArray7(3).Text = FormatNumber(CDec(myTextBoxArray7(3).Text) + (CDec(TextBox24.Text) - CDec(myTextBoxArray7(4).Text)), 2)
-                        myTextBoxArray7(4).Text = TextBox24.Text
-                    End If
+                    myTextBoxArray7(3).Text = FormatNumber(CDec(myTextBoxArray7(3).Text) + (CDec(TextBox24.Text) - CDec(myTextBoxArray7(4).Text)), 2)
+                    myTextBoxArray7(4).Text = TextBox24.Text
                 End If
             End If
 

@@ -126,10 +126,8 @@ Partial Class PR_940_25
                 ' goes to the fourth quarter, so the quarters add up to the total.
                 If Not Decimal.Compare(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text)) = 0 Then
 
-                    If Decimal.Compare(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text)) <> 0 Then
-                        myTextBoxArray7(3).Text = FormatNumber(Decimal.Add(Decimal.Parse(myTextBoxArray7(3).Text), Decimal.Subtract(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text))), 2)
-                        myTextBoxArray7(4).Text = TextBox24.Text
-                    End If
+                    myTextBoxArray7(3).Text = FormatNumber(Decimal.Add(Decimal.Parse(myTextBoxArray7(3).Text), Decimal.Subtract(Decimal.Parse(TextBox24.Text), Decimal.Parse(myTextBoxArray7(4).Text))), 2)
+                    myTextBoxArray7(4).Text = TextBox24.Text
                 End If
 
             End If

@@ -116,10 +116,8 @@ Partial Friend Class PR_940_26
                 ' the fourth quarter so the quarters match the total. Example: total 1,000.00 and
                 ' quarters summing 990.00 put 10.00 more on quarter four.
                 If Not Decimal.Parse(TextBox24.Text) = Decimal.Parse(myTextBoxArray7(4).Text) Then
-                    If Decimal.Parse(TextBox24.Text) <> Decimal.Parse(myTextBoxArray7(4).Text) Then
-                        myTextBoxArray7(3).Text = FormatNumber(Decimal.Parse(myTextBoxArray7(3).Text) + (Decimal.Parse(TextBox24.Text) - Decimal.Parse(myTextBoxArray7(4).Text)), 2)
-                        myTextBoxArray7(4).Text = TextBox24.Text
-                    End If
+                    myTextBoxArray7(3).Text = FormatNumber(Decimal.Parse(myTextBoxArray7(3).Text) + (Decimal.Parse(TextBox24.Text) - Decimal.Parse(myTextBoxArray7(4).Text)), 2)
+                    myTextBoxArray7(4).Text = TextBox24.Text
                 End If
             End If
 
