@@ -146,6 +146,17 @@ Partial Module Module_Main
 
     End Sub
 
+    ''' <summary>
+    ''' Frees the fonts, formats and form images a print's pages drew with, once the document is
+    ''' saved, and empties the list for the next print.
+    ''' </summary>
+    Friend Sub DisposePrintResources(ByVal resources As List(Of IDisposable))
+        For Each d As IDisposable In resources
+            If d IsNot Nothing Then d.Dispose()
+        Next
+        resources.Clear()
+    End Sub
+
     Friend Sub OpenLocalRatesLimitsSetupScreen()
 
         Dim frm As New PR_LocalRatesLimitsSetup

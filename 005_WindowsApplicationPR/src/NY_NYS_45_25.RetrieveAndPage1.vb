@@ -155,10 +155,7 @@ Partial Friend Class NY_NYS_45_25
                 My.Computer.FileSystem.DeleteFile(strFileName_temp)
             End If
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub

@@ -236,10 +236,7 @@ Partial Friend Class PR_1099_Print
             If System.IO.File.Exists(strPdfName) Then
                 My.Computer.FileSystem.DeleteFile(strPdfName)
             End If
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub

@@ -84,10 +84,7 @@ Partial Class PR_940_20
             End If
 
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
 
             ' The XML export is offered only for the licensed module set. It comes after the PDF
             ' has been deleted, and only once the form has been drawn and saved whole.

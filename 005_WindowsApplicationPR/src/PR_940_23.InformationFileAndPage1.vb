@@ -53,10 +53,7 @@ Partial Class PR_940_23
             ' or failed, so nothing is left in the Form folder.
             If File.Exists(FileSave) Then My.Computer.FileSystem.DeleteFile(FileSave)
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
 
             ' The EFW2 prompt is offered only once the form has been drawn and saved whole.
             If blnFileCheck AndAlso blnSaved Then

@@ -68,10 +68,7 @@ Partial Class PR_940_25
             ' failed.
             If File.Exists(strPDFFileName) Then My.Computer.FileSystem.DeleteFile(strPDFFileName)
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
             ' The XML prompt is offered only once the form has been drawn and saved whole.
             If (flagEmail = True) AndAlso blnSaved Then
                 Dim ErrorMsg As New ErrorForm

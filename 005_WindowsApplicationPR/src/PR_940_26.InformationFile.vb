@@ -55,10 +55,7 @@ Partial Class PR_940_26
                 My.Computer.FileSystem.DeleteFile((myPDFFileName))
             End If
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
             ' The offer to write the XML file comes only once the form has been drawn and saved
             ' whole.
             If blnDNR = True AndAlso blnSaved Then

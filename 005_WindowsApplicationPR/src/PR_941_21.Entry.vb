@@ -322,10 +322,7 @@ Partial Class PR_941_21
                 My.Computer.FileSystem.DeleteFile(strFileOutputPath)
             End If
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
             ' The filing prompt appears only when the report was saved.
             If blnCheckCustomerType = True AndAlso blnPrinted Then
                 Using objFlag As New ErrorForm

@@ -222,10 +222,7 @@ Partial Class PR_941_21_Q2
             If System.IO.File.Exists(strFileName) Then My.Computer.FileSystem.DeleteFile(strFileName)
 
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
 
             ' The electronic-file offer appears only when the report was saved.
             If blnCheckFlag AndAlso blnPrinted Then

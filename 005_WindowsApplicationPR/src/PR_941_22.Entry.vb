@@ -292,10 +292,7 @@ Partial Class PR_941_22
             End If
             ' The PDF document is cleared on every exit path, including after an error.
             Me.C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

@@ -235,10 +235,7 @@ Partial Class PR_941_23
             End If
 
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

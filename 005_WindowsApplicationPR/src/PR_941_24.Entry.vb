@@ -242,10 +242,7 @@ Partial Class PR_941_24
                 My.Computer.FileSystem.DeleteFile(m_strOutputFile)
             End If
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

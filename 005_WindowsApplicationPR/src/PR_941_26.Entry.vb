@@ -285,10 +285,7 @@ Partial Class PR_941_26
             If System.IO.File.Exists(strDestinationFullPath) Then My.Computer.FileSystem.DeleteFile(strDestinationFullPath)
 
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

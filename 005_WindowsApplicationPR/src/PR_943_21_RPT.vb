@@ -69,10 +69,7 @@ Partial Friend Class PR_943_21
                 My.Computer.FileSystem.DeleteFile(FilePath_For_PDF)
             End If
             Call C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

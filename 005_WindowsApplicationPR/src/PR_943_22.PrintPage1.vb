@@ -65,10 +65,7 @@ Partial Friend Class PR_943_22
         Finally
             If System.IO.File.Exists(strFileName) = True Then My.Computer.FileSystem.DeleteFile(strFileName)
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub

@@ -43,10 +43,7 @@ Partial Friend Class PR_943_23
             ' skips the delete when Save never created the file.
             If File.Exists(strFilename) Then My.Computer.FileSystem.DeleteFile(strFilename)
             Me.C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

@@ -42,10 +42,7 @@ Partial Friend Class PR_943_24
                 My.Computer.FileSystem.DeleteFile(NewDocument)
             End If
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub

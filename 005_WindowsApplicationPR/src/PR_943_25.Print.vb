@@ -37,10 +37,7 @@ Partial Friend Class PR_943_25
             ' file is left on disk.
             If File.Exists(nDestFile) Then My.Computer.FileSystem.DeleteFile(nDestFile)
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

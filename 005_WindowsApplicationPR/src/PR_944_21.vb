@@ -361,10 +361,7 @@ Partial Class PR_944_21
                 My.Computer.FileSystem.DeleteFile(file_name)
             End If
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

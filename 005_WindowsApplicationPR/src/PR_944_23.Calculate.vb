@@ -266,10 +266,7 @@ Partial Class PR_944_23
             If IO.File.Exists(strFilename) Then My.Computer.FileSystem.DeleteFile(strFilename)
 
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

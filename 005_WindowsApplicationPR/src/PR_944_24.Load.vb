@@ -351,10 +351,7 @@ Partial Friend Class PR_944_24
                 My.Computer.FileSystem.DeleteFile(strPDFFileName)
             End If
             Me.C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub

@@ -339,10 +339,7 @@ TextBox70.Leave
             ' the company folder.
             If System.IO.File.Exists(pdfPath944) = True Then My.Computer.FileSystem.DeleteFile(pdfPath944)
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 

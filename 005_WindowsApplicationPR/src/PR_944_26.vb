@@ -336,10 +336,7 @@ Partial Class PR_944_26
             ' The PDF is removed once StartAndWaitProcess returns, and also after a failure.
             If File.Exists(strFileSource) Then : My.Computer.FileSystem.DeleteFile(strFileSource) : End If
             C1PdfDocument1.Clear()
-            For Each d As IDisposable In m_PrintResources
-                If d IsNot Nothing Then d.Dispose()
-            Next
-            m_PrintResources.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
 
