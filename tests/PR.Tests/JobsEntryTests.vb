@@ -133,9 +133,11 @@ Public Class JobsEntryTests
         Assert.Contains("Park", report)
     End Sub
 
-    <Fact>
-    Public Sub AfterTheFact_SavesThePayTypedAndWorksOutSocialSecurityAndMedicare()
-        Dim id = co.AddEmployee("102", "Park", "PA", 20D, 40)
+    ''' <summary>
+    ''' Enters an after-the-fact check for the employee with 500.00 of regular pay, typed in the pay
+    ''' line after the given number of pay lines added and left blank, and saves it.
+    ''' </summary>
+    Private Sub PayAfterTheFact(ByVal id As Long, ByVal blankLines As Integer)
         Company.Answering(Sub(f)
                               If Company.AnswerYes(f) Then Return
                               If TypeOf f Is PR_ATFEntriesNew AndAlso f.Tag Is Nothing Then
@@ -143,15 +145,23 @@ Public Class JobsEntryTests
                                   Dim atf = DirectCast(f, PR_ATFEntriesNew)
                                   atf.C1DateEdit1.Value = New Date(2026, 12, 11)
                                   atf.C1FlexGrid6(0, 1) = id
-                                  atf.C1FlexGrid1.Rows.Add()
-                                  Company.Type(atf.C1FlexGrid1, 1, 0, "1")
-                                  Company.Type(atf.C1FlexGrid1, 1, 2, "500.00")
+                                  For i = 0 To blankLines
+                                      atf.C1FlexGrid1.Rows.Add()
+                                  Next
+                                  Company.Type(atf.C1FlexGrid1, blankLines + 1, 0, "1")
+                                  Company.Type(atf.C1FlexGrid1, blankLines + 1, 2, "500.00")
                                   atf.ComboBox1.SelectedIndex = 1
                                   Company.Later(f, atf.ActOk)
                               ElseIf TypeOf f Is PR_ATFEntriesNew AndAlso co.Checks.Any Then
                                   f.Close()
                               End If
                           End Sub, Sub() co.Press("ActATF"))
+    End Sub
+
+    <Fact>
+    Public Sub AfterTheFact_SavesThePayTypedAndWorksOutSocialSecurityAndMedicare()
+        Dim id = co.AddEmployee("102", "Park", "PA", 20D, 40)
+        PayAfterTheFact(id, 0)
 
         Using db = co.Context()
             Dim check = db.Main_CheckRegister.Single
@@ -159,6 +169,23 @@ Public Class JobsEntryTests
             Assert.Equal(CShort(PR_TypeEntries._ATF), check.PrEntryMethod.Value)
             Assert.Equal(461.75D, check.CheckTotalAmount.Value)
             Assert.Equal(500D, db.PR_PayInformation.Single(Function(p) p.PostID = check.Id).TotalAmount.Value)
+            Dim taxes = db.PR_DeductionInformation.Where(Function(d) d.PostID = check.Id).ToDictionary(Function(d) d.IdDescription.Value, Function(d) d.Amount.Value)
+            Assert.Equal(31D, taxes(PR_DeductionDefault._SocialSecurity))
+            Assert.Equal(7.25D, taxes(PR_DeductionDefault._Medicare))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' An after-the-fact check whose first pay line was added but left blank still works social
+    ''' security and Medicare out on the pay typed in the next line (500.00: 31.00 and 7.25).
+    ''' </summary>
+    <Fact>
+    Public Sub AfterTheFact_PayLineLeftBlank_DoesNotStopTheTaxSums()
+        Dim id = co.AddEmployee("102", "Park", "PA", 20D, 40)
+        PayAfterTheFact(id, 1)
+
+        Using db = co.Context()
+            Dim check = db.Main_CheckRegister.Single
             Dim taxes = db.PR_DeductionInformation.Where(Function(d) d.PostID = check.Id).ToDictionary(Function(d) d.IdDescription.Value, Function(d) d.Amount.Value)
             Assert.Equal(31D, taxes(PR_DeductionDefault._SocialSecurity))
             Assert.Equal(7.25D, taxes(PR_DeductionDefault._Medicare))
