@@ -19,13 +19,6 @@ Public Class Issue57941CTests
         End Get
     End Property
 
-    ''' <summary>Twelve monthly checks of one gross with 10% federal, social security and Medicare withheld.</summary>
-    Private Sub PayMonthly(ByVal employee As Long, ByVal year As Integer, ByVal gross As Decimal)
-        For m = 1 To 12
-            co.AddCheck(employee, New Date(year, m, 15), gross, "CA", (PR_DeductionDefault._FederalWT, gross / 10), (PR_DeductionDefault._SocialSecurity, gross * 0.062D), (PR_DeductionDefault._Medicare, gross * 0.0145D))
-        Next
-    End Sub
-
     ''' <summary>
     ''' The depositor choice saved in the payroll header file (here the second one, a monthly
     ''' schedule depositor) is the one the 941 of 2026 shows, not always the first.
@@ -53,7 +46,7 @@ Public Class Issue57941CTests
     ''' </summary>
     <Fact>
     Public Sub Form941_26_InformationFile_HasTheQuartersLiabilityUnderTheRoot()
-        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2026, 3000D)
+        co.PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2026, 3000D)
         co.ChoosePeriod(co.FederalTab, 2026, 2)
         ' The 13th module letter 4 (EFW2) offers the information file before the print.
         Utility.g_strCustomerModules = "NNNNNNNNNNNN4"
@@ -80,7 +73,7 @@ Public Class Issue57941CTests
     ''' </summary>
     <Fact>
     Public Sub Form941_26_WithoutItsFormImage_SavesNoPartlyDrawnForm()
-        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2026, 3000D)
+        co.PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2026, 3000D)
         co.ChoosePeriod(co.FederalTab, 2026, 2)
         Dim empty = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)
         IO.Directory.CreateDirectory(empty)

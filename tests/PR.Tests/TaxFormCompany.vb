@@ -223,6 +223,13 @@ Public Class TaxFormCompany
         End Using
     End Function
 
+    ''' <summary>Twelve monthly checks of one gross with 10% federal, social security and Medicare withheld.</summary>
+    Public Sub PayMonthly(ByVal employee As Long, ByVal year As Integer, ByVal gross As Decimal)
+        For m = 1 To 12
+            AddCheck(employee, New Date(year, m, 15), gross, "CA", (PR_DeductionDefault._FederalWT, gross / 10), (PR_DeductionDefault._SocialSecurity, gross * 0.062D), (PR_DeductionDefault._Medicare, gross * 0.0145D))
+        Next
+    End Sub
+
     ''' <summary>
     ''' A payroll check (type 2) of an employee: one regular pay line of the gross, worked in the
     ''' state, and the taxes withheld (deduction description, amount).

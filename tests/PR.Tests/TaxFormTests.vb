@@ -26,17 +26,10 @@ Public Class TaxFormTests
         End Get
     End Property
 
-    ''' <summary>Twelve monthly checks of one gross with 10% federal, social security and Medicare withheld.</summary>
-    Private Sub PayMonthly(ByVal employee As Long, ByVal year As Integer, ByVal gross As Decimal)
-        For m = 1 To 12
-            co.AddCheck(employee, New Date(year, m, 15), gross, "CA", (PR_DeductionDefault._FederalWT, gross / 10), (PR_DeductionDefault._SocialSecurity, gross * 0.062D), (PR_DeductionDefault._Medicare, gross * 0.0145D))
-        Next
-    End Sub
-
     <Fact>
     Public Sub Form940_TotalsTheYearsWagesUpToEachEmployeesFutaBase_AndPrintsThem()
-        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2026, 3000D)
-        PayMonthly(co.AddEmployee("2", "Chen", "CA"), 2026, 1000D)
+        co.PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2026, 3000D)
+        co.PayMonthly(co.AddEmployee("2", "Chen", "CA"), 2026, 1000D)
         co.ChoosePeriod(co.FederalTab, 2026, 4)
 
         Dim form As PR_940_26 = Nothing
@@ -62,9 +55,9 @@ Public Class TaxFormTests
 
     <Fact>
     Public Sub Form943_TotalsTheFarmWorkersWagesAndTaxes_AndPrintsThem()
-        PayMonthly(co.AddEmployee("1", "Chen", "CA", PR_EmployeeType._943), 2024, 1000D)
+        co.PayMonthly(co.AddEmployee("1", "Chen", "CA", PR_EmployeeType._943), 2024, 1000D)
         ' A worker reported on the 941 is not on the farm workers' return.
-        PayMonthly(co.AddEmployee("2", "Rivera", "CA"), 2024, 3000D)
+        co.PayMonthly(co.AddEmployee("2", "Rivera", "CA"), 2024, 3000D)
         co.ChoosePeriod(co.FederalTab, 2024, 4)
 
         Dim shown As String() = Nothing
@@ -246,9 +239,9 @@ Public Class TaxFormTests
 
     <Fact>
     Public Sub Form941_TotalsTheQuartersWithholdingAndMonthlyLiability_AndPrintsThem()
-        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2022, 3000D)
+        co.PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2022, 3000D)
         ' A farm worker is reported on the 943, not here.
-        PayMonthly(co.AddEmployee("2", "Chen", "CA", PR_EmployeeType._943), 2022, 1000D)
+        co.PayMonthly(co.AddEmployee("2", "Chen", "CA", PR_EmployeeType._943), 2022, 1000D)
         co.ChoosePeriod(co.FederalTab, 2022, 2)
 
         Dim shown As String() = Nothing
@@ -271,7 +264,7 @@ Public Class TaxFormTests
 
     <Fact>
     Public Sub Form944_TotalsTheYearsWithholdingAndMonthlyLiability_AndPrintsThem()
-        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2024, 3000D)
+        co.PayMonthly(co.AddEmployee("1", "Rivera", "CA"), 2024, 3000D)
         co.ChoosePeriod(co.FederalTab, 2024, 4)
 
         Dim shown As String() = Nothing
@@ -299,8 +292,8 @@ Public Class TaxFormTests
     <InlineData(2024, "PR_941_24")>
     <InlineData(2026, "PR_941_26")>
     Public Sub Form941_OfItsYear_TotalsTheWagesAndMonthlyLiability_AndPrintsThem(ByVal year As Integer, ByVal screen As String)
-        PayMonthly(co.AddEmployee("1", "Rivera", "CA"), year, 3000D)
-        PayMonthly(co.AddEmployee("2", "Chen", "CA", PR_EmployeeType._943), year, 1000D)
+        co.PayMonthly(co.AddEmployee("1", "Rivera", "CA"), year, 3000D)
+        co.PayMonthly(co.AddEmployee("2", "Chen", "CA", PR_EmployeeType._943), year, 1000D)
         co.ChoosePeriod(co.FederalTab, year, 2)
 
         Dim shown As String() = Nothing
