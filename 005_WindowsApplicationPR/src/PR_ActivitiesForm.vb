@@ -21,7 +21,13 @@ Partial Class PR_ActivitiesForm
             Case AME_Form._PR_TaxDepositPayee
                 TaxDepositPayeeRetriveInfomation()
         End Select
+        SetRowActions()
 
+    End Sub
+    ''' <summary>
+    ''' Delete, Update and Print act on a listed row, so they are on only while the list has one.
+    ''' </summary>
+    Private Sub SetRowActions()
         ' Rows.Count includes the fixed header row.
         If C1FlexGrid1.Rows.Count > 1 Then
             ActDelete.Enabled = True
@@ -185,11 +191,7 @@ Partial Class PR_ActivitiesForm
                 AddNewTaxDepositPayee()
         End Select
         ' A first record added to a list opened empty enables what UpdateScreen left off.
-        If C1FlexGrid1.Rows.Count > 1 Then
-            ActDelete.Enabled = True
-            ActUpdate.Enabled = True
-            ActPrint.Enabled = True
-        End If
+        SetRowActions()
     End Sub
     Private Sub AddNewTaxDepositPayee()
         Dim objForm As New PR_AddNewTaxDepositPayee
