@@ -112,7 +112,7 @@ Friend Class PR_AddNewTaxDeposit
             AMEMessageBoxShow(12, "Payee Name")
             Return False
         End If
-        If TextBox10.Text = "" & "0.00" Then
+        If ConvertCurrentToDouble(TextBox10.Text) = 0 Then
             AMEMessageBoxShow(33, "Total Deposit Amount")
             Return False
         End If
@@ -213,7 +213,7 @@ Friend Class PR_AddNewTaxDeposit
                     SaveTaxInformation(strTaxID, ComboBox1.SelectedValue, TextBox2.Text, blnFlag, False)
                 End If
             End If
-            Return True
+            Return blnFlag
 
         Catch ex As Exception
             AMEMessageBoxShow(9, "check information")
@@ -398,8 +398,8 @@ Friend Class PR_AddNewTaxDeposit
 
     ''' <summary>
     ''' Inserts one tax line in its own data context. blnFlag is ByRef and is only ever set to True
-    ''' here, so one successful line keeps the check alive. Errors are shown and swallowed, so the
-    ''' caller cannot tell which line failed.
+    ''' here, so one successful line keeps the check alive. Errors are shown and then passed on to
+    ''' the caller.
     ''' </summary>
     Private Sub SaveTaxInformation(ByVal id As String, ByVal IdDescription As Integer, ByVal strAmount As String, ByRef blnFlag As Boolean, Optional ByVal blnFlagCombTax As Boolean = False)
         '**********************************************************************************************************************
@@ -438,14 +438,16 @@ Friend Class PR_AddNewTaxDeposit
 
         Catch ex As Exception
             MsgBox("Error in saving tax information: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+            Throw
 
         End Try
 
     End Sub
 
     ''' <summary>
-    ''' A single tax line maps back to its own description and fills TextBox2. Several lines mean a
-    ''' combined type: index 1 when the first line is marked CombinedStateElectronicDeposit,
+    ''' A single tax line not marked CombinedStateElectronicDeposit maps back to its own description
+    ''' and fills TextBox2. Any other set of lines means a combined type: index 1 when the first
+    ''' line is marked CombinedStateElectronicDeposit,
     ''' otherwise index 2. Amounts are routed by IdDescription, and any id other than 31 to 34 goes
     ''' to TextBox9. Year, quarter, state and payee come from the first line only.
     ''' </summary>
@@ -487,7 +489,7 @@ Friend Class PR_AddNewTaxDeposit
                 Dim lstOfChild As Object = tdc.ToList
                 For i As Object = 0 To lstOfChild.Count - 1
                     If i = 0 Then
-                        If lstOfChild.Count = 1 Then
+                        If lstOfChild.Count = 1 AndAlso Not lstOfChild(i).CombinedStateElectronicDeposit Then
                             ComboBox1.SelectedValue = lstOfChild(i).IdDescription
                         Else
                             If lstOfChild(i).CombinedStateElectronicDeposit Then
@@ -511,7 +513,7 @@ Friend Class PR_AddNewTaxDeposit
                             TextBox7.Text = lstOfChild(i).PR_TaxDepositPayeeInformation.AddressLine3 & ""
                         End If
                     End If
-                    If lstOfChild.Count = 1 Then
+                    If lstOfChild.Count = 1 AndAlso Not lstOfChild(i).CombinedStateElectronicDeposit Then
                         TextBox2.Text = FormatNumber(lstOfChild(i).TaxAmount, 2)
                     Else
                         Select Case lstOfChild(i).IdDescription
@@ -597,9 +599,9 @@ Friend Class PR_AddNewTaxDeposit
         'set the sate combobox
         If IsNothing(m_taxdepositID) OrElse m_taxdepositID.Length = 0 Then
 
-            ' A new deposit starts on index 3, so the tax type list needs at least four items.
+            ' A new deposit starts on index 3 when the tax type list holds at least four items.
             ' Setup values apply only once the date matches.
-            ComboBox1.SelectedIndex = 3
+            If ComboBox1.Items.Count > 3 Then ComboBox1.SelectedIndex = 3
 
             GetRegisterDepositInformation(arrDepositInformation)
 
