@@ -18,7 +18,8 @@ Friend Class PR_CheckRegisterInformaton
             Try
                 Dim strCriteria As String = String.Empty
 
-                Dim ViewReport As New PR_ReportC1PrintDocument
+                RetrieveCheckInfomation()
+                Using ViewReport As New PR_ReportC1PrintDocument
                 ' The report gets this grid instance, so it works from the rows of the last
                 ' retrieval.
                 ViewReport.fgTemp1 = C1FlexGrid1
@@ -28,6 +29,7 @@ Friend Class PR_CheckRegisterInformaton
                 If ViewReport.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 End If
+                End Using
             Catch ex As Exception
                 MsgBox("Error creating printing document: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
