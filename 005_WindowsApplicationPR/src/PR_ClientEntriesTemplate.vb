@@ -16,7 +16,7 @@ EmployeeRetrieveInfomation()
         Dim strDestopFolder, strFileData As String
         strDestopFolder = My.Computer.FileSystem.SpecialDirectories.Desktop
         strFileData = strDestopFolder & "\ClientEntries.XML"
-        If C1FlexGrid1.Rows.Count > 0 Then
+        If C1FlexGrid1.Rows.Count > C1FlexGrid1.Rows.Fixed Then
             C1FlexGrid1.WriteXml(strFileData)
             MsgBox("File Created Successfully", MsgBoxStyle.Information)
             Me.Close()
@@ -39,21 +39,24 @@ EmployeeRetrieveInfomation()
 
 		Dim stream As System.IO.FileStream = New System.IO.FileStream(datFile, FileMode.Create)
 		bFormatter = New BinaryFormatter
+		Try
 		For i As Int32 = C1FlexGrid1.Rows.Fixed To C1FlexGrid1.Rows.Count - 1
-            x.EmployeeID = C1FlexGrid1.Item(i, 0)
-            x.EmployeeCode = C1FlexGrid1.Item(i, 1)
-            x.EmployeeName = C1FlexGrid1.Item(i, 2)
-            x.EmployeePayMethod = C1FlexGrid1.Item(i, 3)
+            x.EmployeeID = C1FlexGrid1.Item(i, 1)
+            x.EmployeeCode = C1FlexGrid1.Item(i, 2)
+            x.EmployeeName = C1FlexGrid1.Item(i, 3)
+            x.EmployeePayMethod = C1FlexGrid1.Item(i, 4)
             x.EmployeeAmountOrRate = 0
-            x.EmployeeRegHrs = C1FlexGrid1.Item(i, 5)
-            x.EmployeeOTHrs = C1FlexGrid1.Item(i, 6)
-            x.EmployeeDTHrs = C1FlexGrid1.Item(i, 7)
-            x.EmployeeVacRegHrs = C1FlexGrid1.Item(i, 8)
-            x.EmployeeSickRegHrs = C1FlexGrid1.Item(i, 9)
-            x.EmployeeHolidayRegHrs = C1FlexGrid1.Item(i, 10)
+            x.EmployeeRegHrs = C1FlexGrid1.Item(i, 6)
+            x.EmployeeOTHrs = C1FlexGrid1.Item(i, 7)
+            x.EmployeeDTHrs = C1FlexGrid1.Item(i, 8)
+            x.EmployeeVacRegHrs = C1FlexGrid1.Item(i, 9)
+            x.EmployeeSickRegHrs = C1FlexGrid1.Item(i, 10)
+            x.EmployeeHolidayRegHrs = C1FlexGrid1.Item(i, 11)
             bFormatter.Serialize(stream, x)
         Next
+		Finally
 		stream.Close()
+		End Try
     End Sub
     Private Sub EmployeeRetrieveInfomation()
         Cursor.Current = Cursors.WaitCursor
@@ -89,6 +92,7 @@ EmployeeRetrieveInfomation()
             ' in the fixed column.
             C1FlexGrid1.DrawMode = C1.Win.C1FlexGrid.DrawModeEnum.OwnerDraw
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
