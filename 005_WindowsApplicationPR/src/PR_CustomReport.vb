@@ -116,6 +116,7 @@ Friend Class PR_CustomReport
 
             If l_C1PrintDocument1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            l_C1PrintDocument1.Dispose()
 
         Catch ex As Exception
             MsgBox("Open Report - Error: " & ex.Message, MsgBoxStyle.OKOnly Or MsgBoxStyle.Exclamation, g_MSGText)
