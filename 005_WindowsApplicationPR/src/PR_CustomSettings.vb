@@ -60,7 +60,7 @@ Friend Class PR_CustomSettings
         ' These codes must match GetEmployeeSettingInfo: 4 maps to C1CheckBox5, 5 to 6, 6 to 7 and
         ' 7 to C1CheckBox4.
         For Each strRetrieveInfo As String In arrEmployeeInfo
-            Select Case strRetrieveInfo
+            Select Case Val(strRetrieveInfo)
                 Case 1
                     C1CheckBox1.Checked = True
                 Case 2
