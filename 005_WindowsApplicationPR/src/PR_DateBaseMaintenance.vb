@@ -61,6 +61,7 @@ Partial Class PR_DateBaseMaintenance
                 If (r.ShowDialog()) = System.Windows.Forms.DialogResult.OK Then
                     RetrieveEmployeeInfomationForDataBaseMaintenance(C1FlexGrid1)
                 End If
+                r.Dispose()
             End If
 
         Catch ex As System.Exception
@@ -92,6 +93,7 @@ Partial Class PR_DateBaseMaintenance
                 oEditCheck.g_EntriesID = l_Result
                 If (oEditCheck.ShowDialog()) = System.Windows.Forms.DialogResult.OK Then
                 End If
+                oEditCheck.Dispose()
             Else
 
                 Dim sRow As New PR_ATFEntriesNew
@@ -99,6 +101,7 @@ Partial Class PR_DateBaseMaintenance
                 sRow.g_EntriesID = l_Result
                 If (sRow.ShowDialog()) = System.Windows.Forms.DialogResult.OK Then
                 End If
+                sRow.Dispose()
 
             End If
             ' The list is reloaded whatever the dialog returns.
@@ -122,6 +125,7 @@ Partial Class PR_DateBaseMaintenance
                 oEditCheck.g_EntriesID = l_Result
                 If (oEditCheck.ShowDialog()) = System.Windows.Forms.DialogResult.OK Then
                 End If
+                oEditCheck.Dispose()
             Else
 
                 Dim sRow As New PR_ATFEntriesNew
@@ -129,6 +133,7 @@ Partial Class PR_DateBaseMaintenance
                 sRow.g_EntriesID = l_Result
                 If (sRow.ShowDialog()) = System.Windows.Forms.DialogResult.OK Then
                 End If
+                sRow.Dispose()
 
             End If
             RetrieveDeductionInfomationForDataBaseMaintenance(C1FlexGrid3, ComboBox2.Text)
