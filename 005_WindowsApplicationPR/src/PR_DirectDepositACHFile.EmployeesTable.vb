@@ -59,6 +59,7 @@ Partial Class PR_DirectDepositACHFile
             C1FlexGrid1.SelectionMode = SelectionModeEnum.ListBox
             C1FlexGrid1.DrawMode = DrawModeEnum.OwnerDraw
         Catch ex As Exception
+            AMEMessageBoxShow(0, ex.Message)
         End Try
     End Sub
 
