@@ -12,20 +12,23 @@ Partial Class PR_DirectDepositACHFile
 #End Region
 
     ''' <summary>
-    ''' CreateACHFile catches its own errors, so the save and the report still run after a failed
-    ''' build.
+    ''' CreateACHFile catches its own errors and leaves the text empty, so the save and the report
+    ''' are skipped after a failed build.
     ''' </summary>
     Private Sub ActOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActOk.Click
 
         Dim strReturnPath As String
 
-        strReturnPath = My.Computer.FileSystem.SpecialDirectories.Desktop + g_strACHFileName + g_strMyCompanyID + "_" + Format(Now, "ddmmmyyyy") + ".TXT"
+        strReturnPath = My.Computer.FileSystem.SpecialDirectories.Desktop + g_strACHFileName + g_strMyCompanyID + "_" + Format(Now, "ddMMMyyyy") + ".TXT"
         ' Cleared first so that a build that fails before the header does not save the text from
         ' the previous run.
         ACHFileText.Text = String.Empty
 
         'build the ACH file text
         CreateACHFile()
+        If ACHFileText.Text = String.Empty Then
+            Exit Sub
+        End If
 
         'save the ACH file to the desktop
         SaveACHFile(strReturnPath)
@@ -173,7 +176,7 @@ Partial Class PR_DirectDepositACHFile
                     If blnField1 Then                                                        ' from the TIN
                         x5 = Trim(Replace(x3, "-", ""))
                     Else
-                        x5 = IIf(blnField6, strAccountNumber, strRoutingOrTransitNumber)
+                        x5 = IIf(blnField6, x11, strRoutingOrTransitNumber)
                     End If
                 End If
 
@@ -339,6 +342,7 @@ Partial Class PR_DirectDepositACHFile
             End Using
 
         Catch ex As Exception
+            ACHFileText.Text = String.Empty
             AMEMessageBoxShow(0, ex.Message)
         End Try
 
