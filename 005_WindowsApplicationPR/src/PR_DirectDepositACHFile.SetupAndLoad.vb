@@ -75,7 +75,7 @@ Partial Class PR_DirectDepositACHFile
     Private Sub C1DateEdit3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DateEdit3.KeyPress
         If Asc(e.KeyChar) = 13 Then 'If Enter is pressed
             If IsDate(C1DateEdit3.Text) Then
-                If (IsDate(C1DateEdit2.Text) <= IsDate(C1DateEdit3.Text)) Or (C1DateEdit3.Text = C1DateEdit2.Text) Then
+                If (IsDate(C1DateEdit2.Text) AndAlso CDate(C1DateEdit2.Text) <= CDate(C1DateEdit3.Text)) Or (C1DateEdit3.Text = C1DateEdit2.Text) Then
                     FillInTaxDepositTable()
                     System.Windows.Forms.SendKeys.Send("{TAB}")
                 End If
