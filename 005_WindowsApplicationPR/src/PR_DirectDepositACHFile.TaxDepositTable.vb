@@ -19,7 +19,7 @@ Partial Class PR_DirectDepositACHFile
         row_NYCTitle = 0
 
         Try
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             Dim dt_Check = (From p In db.PR_TaxInformation
                             Where p.Main_CheckRegister.CheckDate >= C1DateEdit2.Text _
                                 And p.Main_CheckRegister.CheckDate <= C1DateEdit3.Text
@@ -82,7 +82,7 @@ Partial Class PR_DirectDepositACHFile
 
                                     row_NYSTitle = C1FlexGrid2.Rows.Count - 1
                                 Else
-                                    C1FlexGrid2(C1FlexGrid2.Rows.Count - 1, 9) = C1FlexGrid2(C1FlexGrid2.Rows.Count - 1, 9) + C.TaxAmount
+                                    C1FlexGrid2(row_NYSTitle, 9) = C1FlexGrid2(row_NYSTitle, 9) + C.TaxAmount
 
                                     If C.IdDescription = 31 Then
                                         C1FlexGrid2(row_NYSTitle, 11) = C.TaxAmount
@@ -119,7 +119,7 @@ Partial Class PR_DirectDepositACHFile
 
                                     row_NYCTitle = C1FlexGrid2.Rows.Count - 1
                                 Else
-                                    C1FlexGrid2(C1FlexGrid2.Rows.Count - 1, 9) = C1FlexGrid2(C1FlexGrid2.Rows.Count - 1, 9) + C.TaxAmount
+                                    C1FlexGrid2(row_NYCTitle, 9) = C1FlexGrid2(row_NYCTitle, 9) + C.TaxAmount
 
                                     If C.IdDescription = 33 Then
                                         C1FlexGrid2(row_NYCTitle, 11) = C.TaxAmount
@@ -132,6 +132,7 @@ Partial Class PR_DirectDepositACHFile
                     End Select
                 Next
             Next
+            End Using
 
             ' Columns are sized after filling so that their widths fit the loaded text.
             C1FlexGrid2.AutoSizeCols()
