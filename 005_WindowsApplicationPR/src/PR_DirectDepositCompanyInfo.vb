@@ -11,10 +11,12 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Friend Class PR_DirectDepositCompanyInfo
 
     ''' <summary>
-    ''' True once any PR_TaxDirectDepositInfo row exists at load, so OK updates the existing rows
-    ''' instead of inserting new ones.
+    ''' True once any PR_TaxDirectDepositInfo row exists at load or has been inserted by this form,
+    ''' so OK updates the existing rows instead of inserting new ones.
     ''' </summary>
     Private m_blnFlagFederalAndStateUpdate As Boolean = False
+
+    Private m_blnCompanySaveFailed As Boolean = False
 
 
     Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
@@ -97,6 +99,9 @@ Friend Class PR_DirectDepositCompanyInfo
 
         Catch ex As Exception
 
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+            ActOk.Enabled = False
+
         End Try
 
     End Sub
@@ -133,12 +138,14 @@ Friend Class PR_DirectDepositCompanyInfo
                     End If
                     TextBox3.Text = .OwnerName & ""
 
-                    TextBox4.Text = .Main_AddressInfo.Address1 & ""
-                    TextBox5.Text = .Main_AddressInfo.Address2 & ""
-                    TextBox6.Text = .Main_AddressInfo.City & ""
-                    ComboBox1.Text = .Main_AddressInfo.State & ""
-                    MaskedTextBox2.Text = .Main_AddressInfo.Zip & ""
-                    MaskedTextBox3.Text = .Main_AddressInfo.Phone & ""
+                    If .Main_AddressInfo IsNot Nothing Then
+                        TextBox4.Text = .Main_AddressInfo.Address1 & ""
+                        TextBox5.Text = .Main_AddressInfo.Address2 & ""
+                        TextBox6.Text = .Main_AddressInfo.City & ""
+                        ComboBox1.Text = .Main_AddressInfo.State & ""
+                        MaskedTextBox2.Text = .Main_AddressInfo.Zip & ""
+                        MaskedTextBox3.Text = .Main_AddressInfo.Phone & ""
+                    End If
 
                     TextBox1.Text = .NameOfBank & ""
                     TextBox7.Text = .RoutingOrTransitNumber & ""
@@ -169,7 +176,9 @@ Friend Class PR_DirectDepositCompanyInfo
     Private Sub ActOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActOk.Click
 
         'UPDATE COMPANY INFORMATION
+        m_blnCompanySaveFailed = False
         UpdateCompanyInformation()
+        If m_blnCompanySaveFailed Then Exit Sub
 
         'UPDATE FEDERAL AND STATE INFORMATION
         If m_blnFlagFederalAndStateUpdate Then
@@ -214,7 +223,7 @@ Friend Class PR_DirectDepositCompanyInfo
                     End If
                     .RoutingNumber = C1FlexGrid1(intcounter, 2) & ""
                     .AccountNumber = C1FlexGrid1(intcounter, 3) & ""
-                    .CreatedDate = Now
+                    .CreateDate = Now
 
                 End With
 
@@ -223,8 +232,11 @@ Friend Class PR_DirectDepositCompanyInfo
             Next
 
             db.SubmitChanges()
+            m_blnFlagFederalAndStateUpdate = True
 
         Catch ex As Exception
+
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
         End Try
 
@@ -238,7 +250,7 @@ Friend Class PR_DirectDepositCompanyInfo
 
             Dim db As New MyDatabaseContext(g_strConnectionString)
             Dim currentrecordFederal As PR_TaxDirectDepositInfo = (From p In db.PR_TaxDirectDepositInfo _
-                                                         Where p.FederalTax).First
+                                                         Where p.FederalTax).FirstOrDefault
 
             'UPDATE FEDERAL
             If currentrecordFederal IsNot Nothing Then
@@ -255,7 +267,7 @@ Friend Class PR_DirectDepositCompanyInfo
 
             'UPDATE STATE
             Dim currentrecordState As PR_TaxDirectDepositInfo = (From p In db.PR_TaxDirectDepositInfo _
-                                                         Where p.State = "").First
+                                                         Where Not p.FederalTax AndAlso p.State = "").FirstOrDefault
 
             ' The state record is found by its empty State, which is what
             ' AddNewFederalAndStateInfo stores.
@@ -274,6 +286,8 @@ Friend Class PR_DirectDepositCompanyInfo
             db.SubmitChanges()
 
         Catch ex As Exception
+
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
         End Try
 
@@ -315,6 +329,9 @@ Friend Class PR_DirectDepositCompanyInfo
 
 
         Catch ex As Exception
+
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+            m_blnCompanySaveFailed = True
 
         End Try
 
