@@ -33,7 +33,9 @@ Class PR_DirectDepositPrenote
         ACHFileText.Text = String.Empty
 
         CreateACHFile()
-        SaveACHFile()
+        If ACHFileText.Text <> String.Empty Then
+            SaveACHFile()
+        End If
     End Sub
 
     Private Sub GetDirectDepositSetupInformation()
@@ -139,8 +141,8 @@ Class PR_DirectDepositPrenote
             ACHFileText.Text = "621" &
                 strCompanyIDForBatchHeader.PadLeft(10) &
                 strCompanySettlementDate.PadLeft(10) &
-                Format(Now(), "yymmdd") &
-                Format(Now, "yymmdd") & "1" &
+                Format(Now(), "yyMMdd") &
+                Format(Now, "yyMMdd") & "1" &
                 Mid(strDestinationName, 1, 23).PadRight(23) &
                 Mid(strOriginName, 1, 23).PadRight(23) &
                 Space(8) & "1      " & vbCrLf
@@ -156,8 +158,8 @@ Class PR_DirectDepositPrenote
 
             ACHFileText.Text &= strRecord &
                 Mid(strCompanyDirectDepositAbbrName, 1, 16).PadRight(16) & "       " & Space(13) & "" &
-                strEffectiveDate.PadLeft(9) & "PPD" & Format(CDate(c1DateEdit1.Value), "yymmdd") &
-                Format(CDate(c1DateEdit1.Value), "yymmdd") &
+                strEffectiveDate.PadLeft(9) & "PPD" & Format(CDate(c1DateEdit1.Value), "yyMMdd") &
+                Format(CDate(c1DateEdit1.Value), "yyMMdd") &
                 Space(3) & vbCrLf & strCompanyDescriptiveDate & "1" & vbCrLf
 
             lngLineCount += 1
@@ -266,15 +268,17 @@ Class PR_DirectDepositPrenote
 
             'Fill gagets extra lines at the end of file until is multiply 10 (= 6 +4 lines in 1 block) 
             For I As Integer = 1 To intBlocks
-                ' The last filler line gets no line break, and the others end with Chr(13) only.
+                ' The last filler line gets no line break, and the others end with a CRLF.
                 ' WriteLine in SaveACHFile adds the final CRLF.
                 If I = intBlocks Then
                     ACHFileText.Text &= StrDup(94, "9")
                 Else
-                    ACHFileText.Text &= StrDup(94, "9") & Chr(13)
+                    ACHFileText.Text &= StrDup(94, "9") & vbCrLf
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+            ACHFileText.Text = String.Empty
         End Try
 
     End Sub
@@ -327,6 +331,7 @@ Class PR_DirectDepositPrenote
             C1FlexGrid1.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.Columns
             C1FlexGrid1.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Cell
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub SaveACHFile()
