@@ -46,6 +46,7 @@ Friend Class PR_DirectDepositSetting
     End Sub
 
     Private Sub SaveScreenXMLInformation()
+        If Not IO.File.Exists(g_strDatabasePath & g_strMyCompanyID & "\PR\PRScreen.xml") Then Exit Sub
         Dim iml As XDocument = XDocument.Load(g_strDatabasePath & g_strMyCompanyID & "\PR\PRScreen.xml")
         Dim ParentMember = From p In iml.Descendants("DirectDepositSetting")
         For Each Member In ParentMember
