@@ -16,7 +16,7 @@ Friend Class PR_EarningsReport
         cdic = New C1.Win.C1FlexGrid.MultiColumnDictionary(strEmployee, 0, False)
         C1FlexGrid6.Cols(1).DataMap = cdic
 
-        strEmployee = " WHERE emp_IsEmployee=0 "
+        strEmployee = " WHERE emp_IsEmployee=1 "
         Call GetEmployeeList(strEmployee, False)
 
         cdic = New C1.Win.C1FlexGrid.MultiColumnDictionary(strEmployee, 1, False)
@@ -36,7 +36,7 @@ Friend Class PR_EarningsReport
     End Sub
 
     Private Sub ActOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActOk.Click
-        Dim rpt As PR_ReportC1PrintDocument
+        Dim rpt As PR_ReportC1PrintDocument = Nothing
         Dim strSQL As String
         Dim strVendor() As String
 
@@ -85,6 +85,8 @@ Friend Class PR_EarningsReport
                 End If
             Catch ex As Exception
                 MsgBox("Error in open PR Reports" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+            Finally
+                If rpt IsNot Nothing Then rpt.Dispose()
             End Try
         End If
     End Sub
