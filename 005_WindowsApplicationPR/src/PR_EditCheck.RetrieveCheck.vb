@@ -16,9 +16,17 @@ Partial Class PR_EditCheck
         If Not m_EmployeeLocalOtherCode Is Nothing Then C1FlexGrid8(0, 0) = m_EmployeeLocalOtherCode
     End Sub
 
+    Private m_PayTypeGridMenu As ContextMenuStrip
+
+    Private Sub PR_EditCheck_DisposePayTypeGridMenu(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If m_PayTypeGridMenu IsNot Nothing Then m_PayTypeGridMenu.Dispose()
+    End Sub
+
     Private Sub C1FlexGrid1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid1.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
+            If Not m_PayTypeGridMenu Is Nothing Then m_PayTypeGridMenu.Dispose()
             Dim mnu As New ContextMenuStrip
+            m_PayTypeGridMenu = mnu
             mnu.Items.Add(NSC(948648))
             mnu.Items.Add(NSC(948658))
             mnu.Show(C1FlexGrid1, New Point(e.X, e.Y))
@@ -47,7 +55,7 @@ Partial Class PR_EditCheck
             db.ObjectTrackingEnabled = False
 
             ' First throws when no check has this Id, so the Nothing test below never sees a
-            ' missing row; the empty Catch then leaves the form unfilled with no message.
+            ' missing row; the Catch then reports the error and keeps OK disabled.
             Dim mainQuery As Main_CheckRegister = (From p In db.Main_CheckRegister Where p.Id = CheckID Select p).First
 
             If Not mainQuery Is Nothing Then
@@ -81,6 +89,8 @@ Partial Class PR_EditCheck
             End If
 
         Catch ex As Exception
+            ActOk.Enabled = False
+            MsgBox("Error on retrieve check information:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
