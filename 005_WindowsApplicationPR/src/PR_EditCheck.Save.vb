@@ -314,20 +314,19 @@ Partial Friend Class PR_EditCheck
                 End If
             Next
 
-            ' Reaching this line means every row was queued without error, which lets Finally
-            ' submit them.
+            ' Reaching this line means every row was queued without error, so they are submitted
+            ' here.
+            _context.SubmitChanges()
             _Result = True
             Return _Result
         Catch ex As Exception
-            ' The function returns False here and Finally skips SubmitChanges, so the database is
+            ' The function returns False here and the queued rows are not written, so the database is
             ' left unchanged.
             MsgBox("Save Check Error. Error Message : " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             Return _Result
         Finally
-            ' Every insert above is only queued until this point, so a failure while building rows
-            ' writes nothing. SubmitChanges runs inside Finally, after the Catch, so an exception
-            ' it throws leaves this function instead of showing the message below.
-            If _Result Then _context.SubmitChanges()
+            ' Every insert above is only queued until SubmitChanges, so a failure while building rows
+            ' writes nothing. An exception from SubmitChanges is shown by the Catch above.
         End Try
     End Function
 
