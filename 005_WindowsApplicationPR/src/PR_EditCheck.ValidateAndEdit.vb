@@ -39,10 +39,22 @@ Partial Class PR_EditCheck
         Me.Close()
     End Sub
 
+    Private ctmLastMnu As ContextMenuStrip
+
+    Private Sub PR_EditCheck_DisposeLastGridMenu(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If ctmLastMnu IsNot Nothing Then ctmLastMnu.Dispose()
+    End Sub
+
+    Private Function NewGridMenu() As ContextMenuStrip
+        If ctmLastMnu IsNot Nothing Then ctmLastMnu.Dispose()
+        ctmLastMnu = New ContextMenuStrip
+        Return ctmLastMnu
+    End Function
+
     Private Sub C1FlexGrid2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid2.MouseDown
         Dim ctmMnu As ContextMenuStrip
         If e.Button = Windows.Forms.MouseButtons.Right Then  ' 右键点击
-            ctmMnu = New ContextMenuStrip 'ContextMenuStrip
+            ctmMnu = NewGridMenu() 'ContextMenuStrip
             ctmMnu.Items.Add("Delete row") 'ContextMenu
             ctmMnu.Items.Add("Insert row")
 
@@ -84,7 +96,7 @@ Partial Class PR_EditCheck
                     Dim strTime As String = C1FlexGrid1(e.Row, e.Col).ToString.Trim & ""
                     If strTime.Length > 0 Then
                         Dim arrTime() As String
-                        If strTime.Contains(vbCrLf) Then
+                        If strTime.Contains(":") Then
                             arrTime = strTime.Split(":"c)
                             intValue = Val(arrTime(1)) / 60 + Val(arrTime(0))
                         Else
@@ -222,7 +234,7 @@ Partial Class PR_EditCheck
     Private Sub C1FlexGrid3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid3.MouseDown
         Dim ctmMnu As ContextMenuStrip
         If e.Button = Windows.Forms.MouseButtons.Right Then  ' 右键点击
-            ctmMnu = New ContextMenuStrip  'ContextMenuStrip
+            ctmMnu = NewGridMenu()  'ContextMenuStrip
             ctmMnu.Items.Add("Delete row")  'ContextMenu
             ctmMnu.Items.Add("Insert row")
 
@@ -286,7 +298,7 @@ Partial Class PR_EditCheck
     Private Sub C1FlexGrid4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid4.MouseDown
         Dim ctmMnu As ContextMenuStrip
         If e.Button = Windows.Forms.MouseButtons.Right Then  ' 右键点击
-            ctmMnu = New ContextMenuStrip   'ContextMenuStrip
+            ctmMnu = NewGridMenu()   'ContextMenuStrip
             ctmMnu.Items.Add("Delete row")   'ContextMenu
             ctmMnu.Items.Add("Insert row")
             ctmMnu.Show(C1FlexGrid4, New System.Drawing.Point(e.X, e.Y))
