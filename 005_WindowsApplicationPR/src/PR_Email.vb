@@ -135,12 +135,16 @@ Partial Friend Class PR_Email
             ' Attachment throws if the file is missing. The Catch below shows the error and the
             ' loop goes on to the next employee.
             msg.Attachments.Add(New Attachment(strAttachFilename))
-            Dim smtp As SmtpClient = New SmtpClient()
+            Using smtp As SmtpClient = New SmtpClient()
             smtp.Host = TextBox1.Text
             If CheckBox1.Checked Then
                 smtp.Port = 465
+                smtp.EnableSsl = True
             Else
                 smtp.Port = 587
+            End If
+            If intSmtpPort <> 0 Then
+                smtp.Port = intSmtpPort
             End If
             ' Credentials are set only when both user name and password are non-empty; otherwise
             ' the mail is sent without them.
@@ -149,8 +153,11 @@ Partial Friend Class PR_Email
             End If
 
             smtp.Send(msg)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956566))
+        Finally
+            msg.Dispose()
         End Try
     End Sub
 
@@ -182,6 +189,9 @@ Partial Friend Class PR_Email
     ''' </summary>
     Private Sub SaveScreenXMLInformation()
         Dim securityInfo As New WELSANOR.MainSecurityManager
+        If Not System.IO.File.Exists(g_strDatabasePath & g_strMyCompanyID & eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956812)) Then
+            Return
+        End If
         Dim mainXMLDocument As XDocument = XDocument.Load(g_strDatabasePath & g_strMyCompanyID & eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956812))
         Dim main = From ParentElement In mainXMLDocument.Descendants(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(956846)) _
                    Select ParentElement
