@@ -16,10 +16,10 @@ Partial Class PR_Employee
             Dim dc As MyDatabaseContext
             Dim msm As New WELSANOR.MainSecurityManager
             Dim emp As PR_DirectDepositInfo
-            ' Existing accounts are deleted before any field is checked, so clearing both boxes of
-            ' both accounts leaves the employee with no direct-deposit rows.
-            DeleteEmployeeDDInformation(id)
+            ' Existing accounts are deleted in the same SubmitChanges as the new ones, so a failed
+            ' insert keeps them; clearing both boxes of both accounts leaves no direct-deposit rows.
             dc = New MyDatabaseContext(g_strConnectionString)
+            dc.PR_DirectDepositInfo.DeleteAllOnSubmit(dc.PR_DirectDepositInfo.Where(Function(p) p.EmpID = CLng(id)))
 
             ' Both fields must be filled for an account to be saved; with only one of them filled,
             ' that account is dropped without a message.
@@ -44,9 +44,6 @@ Partial Class PR_Employee
                 emp.Savings = CheckBox25.Checked
                 emp.CreateDate = Now
                 dc.PR_DirectDepositInfo.InsertOnSubmit(emp)
-                ' Each account is submitted on its own, so if the second insert fails the first
-                ' stays saved, the earlier rows stay deleted, and the catch only shows a message.
-                dc.SubmitChanges()
             End If
 
             If TextBox23.Text.Length > 0 And TextBox24.Text.Length > 0 Then
@@ -67,9 +64,9 @@ Partial Class PR_Employee
                 emp.Savings = CheckBox24.Checked
                 emp.CreateDate = Now
                 dc.PR_DirectDepositInfo.InsertOnSubmit(emp)
-                dc.SubmitChanges()
             End If
-
+            ' One SubmitChanges runs the delete and both inserts in a single transaction.
+            dc.SubmitChanges()
         Catch ex As Exception
             MsgBox(GetString(969242) + ex.Message, vbExclamation, g_MSGText)
         End Try
