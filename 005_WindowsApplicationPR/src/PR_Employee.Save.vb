@@ -188,11 +188,18 @@ Partial Class PR_Employee
             ' Nothing is submitted and the form stays open unless every field copied without an
             ' exception.
             If bDBWorkOK Then
-                dbContext.SubmitChanges()
-                ' The numeric ID is updated only when the employee ID text is a nonzero number.
+                Try
+                    dbContext.SubmitChanges()
+                Catch ex As Exception
+                    bDBWorkOK = False
+                    MsgBox("Error adding employee information: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                End Try
+            End If
+            If bDBWorkOK Then
+                ' The numeric ID is updated only when the employee ID text is a nonzero whole number.
                 If IsNumeric(TextBox1.Text) Then
-                    Dim tagValue As Integer = Integer.Parse(TextBox1.Text)
-                    If tagValue <> 0 Then
+                    Dim tagValue As Integer
+                    If Integer.TryParse(TextBox1.Text, tagValue) AndAlso tagValue <> 0 Then
                         UpdateIDInt(strEmployeeID, tagValue)
                     End If
                 End If
