@@ -150,6 +150,7 @@ Partial Class PR_Employee
             ContextMenu1.Show(C1FlexGrid4, New Point(e.X, e.Y))
             AddHandler ContextMenu1.Items(0).Click, AddressOf AddPayType_Click
             AddHandler ContextMenu1.Items(1).Click, AddressOf DeletePayType_Click
+            AddHandler ContextMenu1.Closed, Sub(s As Object, a As ToolStripDropDownClosedEventArgs) BeginInvoke(New MethodInvoker(AddressOf ContextMenu1.Dispose))
         End If
     End Sub
 
@@ -179,6 +180,7 @@ Partial Class PR_Employee
             ContextMenu1.Show(C1FlexGrid1, New Point(e.X, e.Y))
             AddHandler ContextMenu1.Items(0).Click, AddressOf AddPreTax_Click
             AddHandler ContextMenu1.Items(1).Click, AddressOf DeletePreTax_Click
+            AddHandler ContextMenu1.Closed, Sub(s As Object, a As ToolStripDropDownClosedEventArgs) BeginInvoke(New MethodInvoker(AddressOf ContextMenu1.Dispose))
         End If
     End Sub
 
