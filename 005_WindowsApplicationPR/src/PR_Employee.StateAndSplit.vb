@@ -23,6 +23,7 @@ Partial Friend Class PR_Employee
             Dim clearall = menu.Items(1)
             AddHandler selectall.Click, AddressOf tspSelectAll_Click
             AddHandler clearall.Click, AddressOf tspClearAll_Click
+            AddHandler menu.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf menu.Dispose))
         End If
     End Sub
     Private Sub AddMiscDed_Click()
@@ -86,6 +87,7 @@ Partial Friend Class PR_Employee
         ' Items cannot be added while a DataSource is bound, so the binding is removed before the
         ' rate lists are loaded.
         ComboBox17.DataSource = Nothing
+        ComboBox17.Items.Clear()
         Dim xTest = ComboBox9.Text
         Select Case xTest
             Case "LA"
@@ -334,7 +336,7 @@ Partial Friend Class PR_Employee
     Private Sub ComboBox17_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox17.KeyUp
         ' FindStringExact returns -1 when the typed text matches no item, which clears the
         ' selection.
-        ComboBox1.SelectedIndex = ComboBox1.FindStringExact(ComboBox1.Text)
+        ComboBox17.SelectedIndex = ComboBox17.FindStringExact(ComboBox17.Text)
     End Sub
     ''' <summary>
     ''' The PA and NC controls are hidden and unbound first, so nothing from the previous state
