@@ -40,7 +40,11 @@ Partial Class PR_Employee
                         ' 1.5. Val reads a non-numeric part as 0.
                         dblColEditValue = Val(strArray(1)) / 60 + Val(strArray(0)) 'we obtain the decimal hours.
                     Else
-                        dblColEditValue = CDec(FormatNumber(strColEditValue, 2))
+                        Try
+                            dblColEditValue = CDec(FormatNumber(strColEditValue, 2))
+                        Catch ex As Exception
+                            dblColEditValue = 0
+                        End Try
                     End If
 
 
