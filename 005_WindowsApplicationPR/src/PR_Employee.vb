@@ -251,7 +251,7 @@ Partial Class PR_Employee
             empID = newEmp.Id
             ' The entered employee number is applied only when it is numeric and not 0.
             If IsNumeric(TextBox1.Text) = True Then
-               tmpID = Integer.Parse(TextBox1.Text)
+               Integer.TryParse(TextBox1.Text, tmpID)
                If tmpID <> 0 Then
                   UpdateIDInt(empID, tmpID)
                End If
