@@ -67,6 +67,8 @@ Partial Class PR_Employee_Template
         ' The locality grids are filled only for states listed in listStateWithLocalTax.
         blnResult = listStateWithLocalTax.Contains(ComboBox9.Text)
         If blnResult = True Then
+            C1FlexGrid7.Visible = True
+            C1FlexGrid8.Visible = True
           
             strSQL = "SELECT cCity ,cLocalTaxCode FROM tblLocalTaxRate"
             ' This map pairs each city with its local tax code. The second map pairs it with the
@@ -112,7 +114,9 @@ Partial Class PR_Employee_Template
                     Else
                         ' Decimal entries are rounded to two places first, so "1.256" is stored as
                         ' 1.26.
-                        decVal = CDec(FormatNumber(strVal, 2))
+                        If IsNumeric(strVal) Then
+                            decVal = CDec(FormatNumber(strVal, 2))
+                        End If
 
                     End If
 
