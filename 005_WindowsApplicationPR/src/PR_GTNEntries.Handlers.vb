@@ -3,6 +3,16 @@ Partial Class PR_GTNEntries
 
     Private m_EmployeeDepartmentId, m_EmployeeLocalCode, m_EmployeeLocalOtherCode As String
     Private blnFlagShowAccountInfo As Boolean
+    Private m_LastGridMenu As ContextMenuStrip
+
+    Private Sub TrackGridMenu(ByVal m As ContextMenuStrip)
+        If m_LastGridMenu IsNot Nothing Then m_LastGridMenu.Dispose()
+        m_LastGridMenu = m
+    End Sub
+
+    Private Sub PR_GTNEntries_DisposeGridMenu(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        TrackGridMenu(Nothing)
+    End Sub
 
     ''' <summary>
     ''' Fills the amount column (7) of a pay row from its rate (2) and pay code (1). REG is rate
@@ -70,14 +80,14 @@ Partial Class PR_GTNEntries
         Select Case e.Col
             ' The amount is always computed, so edits typed into it are rejected.
             Case 7
-                e.Cancel = True
+                CalculatePayTypeEntries(e.Row)
             Case 0, 1, 2, 6
                 CalculatePayTypeEntries(e.Row)
             Case 3, 4, 5
                 Dim decTime2 As Decimal = 0
-                Dim strField As String = C1FlexGrid4.Item(e.Row, e.Col).ToString.Trim & ""
+                Dim strField As String = Convert.ToString(C1FlexGrid4.Item(e.Row, e.Col)).Trim & ""
                 If CheckBox2.Checked Then
-                    strField = Format(ConvertCurrentToDouble(strField) / 100, "0.0000").ToString.Replace(".", vbNullChar)
+                    strField = Format(ConvertCurrentToDouble(strField) / 100, "0.0000").ToString
                 End If
                 If strField.Length > 0 Then
                     Dim tArr() As String
@@ -110,6 +120,7 @@ Partial Class PR_GTNEntries
             ' A new menu is built on each right-click, and its handlers are attached after it is
             ' shown.
             Dim m = New ContextMenuStrip
+            TrackGridMenu(m)
             m.Items.Add("Delete Pay Type")
             m.Items.Add("Add Pay Type")
             m.Show(C1FlexGrid4, New Point(e.X, e.Y))
@@ -159,6 +170,7 @@ Partial Class PR_GTNEntries
     Private Sub C1FlexGrid3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid3.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim m = New ContextMenuStrip
+            TrackGridMenu(m)
             m.Items.Add("Delete Misc Type")
             m.Items.Add("Add Misc Type")
             m.Show(C1FlexGrid3, New Point(e.X, e.Y))
@@ -178,6 +190,7 @@ Partial Class PR_GTNEntries
     Private Sub C1FlexGrid2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid2.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim m = New ContextMenuStrip
+            TrackGridMenu(m)
             m.Items.Add("Delete Pre-Tax Type")
             m.Items.Add("Add Pre-Tax Type")
             m.Show(C1FlexGrid2, New Point(e.X, e.Y))
@@ -322,18 +335,21 @@ Partial Class PR_GTNEntries
                 Dim ts As String = "yyyyMMdd"
 
                 ' The first eight characters of the file name are read as yyyyMMdd and become the
-                ' check date. A name not in that form makes ParseExact throw.
+                ' check date. A name not in that form leaves the check date as it is.
                 Dim d As String = Mid(myOpenFileDialog.SafeFileName, 1, 8)
-                Dim tsDate As DateTime = DateTime.ParseExact(d, ts, provider)
+                Dim tsDate As DateTime
+                If DateTime.TryParseExact(d, ts, provider, Globalization.DateTimeStyles.None, tsDate) Then
 
-                C1DateEdit1.Text = tsDate.ToShortDateString
-                ' The date comes from the file name, so it is locked against editing.
-                C1DateEdit1.Enabled = False
+                    C1DateEdit1.Text = tsDate.ToShortDateString
+                    ' The date comes from the file name, so it is locked against editing.
+                    C1DateEdit1.Enabled = False
+                End If
             End If
         End If
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If Not RadioButton1.Checked Then Exit Sub
         C1FlexGrid6.Enabled = True
         ' The employee is reloaded only when CheckBox5 is checked, manual mode is on, and an
         ' employee is selected.
