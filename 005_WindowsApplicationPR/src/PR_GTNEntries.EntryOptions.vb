@@ -292,13 +292,14 @@ Partial Class PR_GTNEntries
                 Try
                     Using rdr As SqlCeDataReader = comm.ExecuteReader
                         While rdr.Read
-                            ' Only ID and MINTT are read, whichever SELECT was built. An error
-                            ' here is swallowed, and rows read so far remain.
-                            employeesCollection.Add(rdr("ID"), rdr("MINTT").ToString())
+                            ' Only ID is kept, whichever SELECT was built (no key). An error
+                            ' here is reported, and rows read so far remain.
+                            employeesCollection.Add(rdr("ID"))
                         End While
                     End Using
                 Catch ex As Exception
-
+                    MsgBox("Process incomplete" & vbCrLf & vbCrLf & _
+                    ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
                 Finally
                     conn.Close()
                     ' Paging and the move to the first employee happen even after a read error,
