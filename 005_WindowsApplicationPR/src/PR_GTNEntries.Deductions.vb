@@ -98,7 +98,7 @@ Partial Friend Class PR_GTNEntries
                                 Else
                                     ' DateDiff by year counts calendar-year boundaries crossed,
                                     ' not full years between the two dates.
-                                    If DateDiff(DateInterval.Year, CDate(C1DateEdit4.Value), CDate(C1DateEdit1.Value)) > 50 Then
+                                    If DateDiff(DateInterval.Year, CDate(C1DateEdit4.Value), CDate(C1DateEdit1.Value)) >= 50 Then
                                         l_dbl_DeduLimit = GetPreTaxLimit(l_int_Year, PreTaxTypeLimit._401KOver50)
                                     Else
                                         l_dbl_DeduLimit = GetPreTaxLimit(l_int_Year, PreTaxTypeLimit._401K)
@@ -110,7 +110,7 @@ Partial Friend Class PR_GTNEntries
                                 If l_bln_ExistSaved = False Then
                                     l_dbl_DeduLimit = GetPreTaxLimit(l_int_Year, PreTaxTypeLimit._SimpleIRA)
                                 Else
-                                    If DateDiff(DateInterval.Year, CDate(C1DateEdit4.Value), CDate(C1DateEdit1.Value)) > 50 Then
+                                    If DateDiff(DateInterval.Year, CDate(C1DateEdit4.Value), CDate(C1DateEdit1.Value)) >= 50 Then
                                         l_dbl_DeduLimit = GetPreTaxLimit(l_int_Year, PreTaxTypeLimit._401KOver50)
                                     Else
                                         l_dbl_DeduLimit = GetPreTaxLimit(l_int_Year, PreTaxTypeLimit._SimpleIRA)
@@ -136,7 +136,7 @@ Partial Friend Class PR_GTNEntries
             Next
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -219,7 +219,7 @@ Partial Friend Class PR_GTNEntries
                 End If
             End While
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
