@@ -149,10 +149,10 @@ Partial Class PR_GTNEntries
                             C1FlexGrid5(intIndex, 0) = C1FlexGrid4(intRowIndex, 0)
                             C1FlexGrid5(intIndex, 3) = C1FlexGrid4(intRowIndex, 7)
                         End If
-                    End If
 
-                    ' This advances whether or not a row was written for this line.
-                    intFromPayInfo += 1
+                        ' This advances only when a row was written for this line.
+                        intFromPayInfo += 1
+                    End If
 
             End Select
 
@@ -221,7 +221,7 @@ Partial Class PR_GTNEntries
                         If blnINsertMiscWise Then C1FlexGrid5.Rows.Add()
                         C1FlexGrid5(intDeductionIndexAsMisc, 5) = C1FlexGrid2(intRowIndex, 0)
                         C1FlexGrid5(intDeductionIndexAsMisc, 6) = C1FlexGrid2(intRowIndex, 3)
-                        intDeductionIndexAsMisc += 1
+                        intDeductionIndexAsMisc = Me.GetIndexForDescription(False)
 
                     Case 2
 
@@ -352,11 +352,11 @@ Partial Class PR_GTNEntries
                     C1FlexGrid5(intIndex, 5) = C1FlexGrid3(intRowIndex, 0)
                     C1FlexGrid5(intIndex, 6) = C1FlexGrid3(intRowIndex, 3)
 
-                    If (C1FlexGrid3.GetDataDisplay(intRowIndex, 0).Contains("Employer Match")) Then
+                    If (C1FlexGrid3.GetDataDisplay(intRowIndex, 0).Contains("Co Match")) Then
                         C1FlexGrid5(intIndex, 7) = "Employer"
                         C1FlexGrid5(intIndex, 8) = "Cont."
 
-                    ElseIf (C1FlexGrid3.GetDataDisplay(intRowIndex, 0).Contains("Employer Medicaid")) Then
+                    ElseIf (C1FlexGrid3.GetDataDisplay(intRowIndex, 0).Contains("Co Medicare")) Then
                         C1FlexGrid5(intIndex, 7) = "Employer"
                         C1FlexGrid5(intIndex, 8) = "Cont."
 
@@ -366,7 +366,7 @@ Partial Class PR_GTNEntries
                     End If
                 End If
                 ' Once past the last row, every following entry appends a new row.
-                intDeductionIndex += 1
+                intDeductionIndex = Me.GetIndexForDescription(False)
             End If
 
         Next
