@@ -85,8 +85,8 @@ Partial Class PR_GTNEntries
         End With
 
 
-        ' Changes the grid's own Highlight style, so highlighted cells take this look too.
-        Dim csNumber As CellStyle = C1FlexGrid5.Styles.Highlight
+        ' Uses a separate named style so only the total row takes this look.
+        Dim csNumber As CellStyle = C1FlexGrid5.Styles.Add("TotalRow")
         csNumber.Font = New Font(C1FlexGrid5.Font, FontStyle.Bold)
         csNumber.ForeColor = Color.Blue
         csNumber.BackColor = Color.LightGray
@@ -114,7 +114,7 @@ Partial Class PR_GTNEntries
         Try
             Dim strPaycode As String
             Dim nextPayType As Object
-            Dim objDBContext As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
+            Using objDBContext As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
 
             ' Tracking is off because the pay types are only read here, never saved.
             objDBContext.ObjectTrackingEnabled = False
@@ -172,12 +172,13 @@ Partial Class PR_GTNEntries
 
                 Next
             End With
+            End Using
+
+            ' Runs only when every row was processed.
+            ValidateMinimumWage(m_dblTotalRegHours, m_dblTotalGrossAmount)
 
         Catch ex As Exception
-
-        Finally
-            ' Runs even after an exception, using whatever totals were reached before the failure.
-            ValidateMinimumWage(m_dblTotalRegHours, m_dblTotalGrossAmount)
+            Throw
         End Try
 
 
