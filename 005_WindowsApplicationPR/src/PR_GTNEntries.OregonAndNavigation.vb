@@ -71,9 +71,9 @@ Partial Friend Class PR_GTNEntries
         ' A zero contribution leaves any existing row with its previous amount.
         If dblFMLContribution > 0 Then
             For intUCRowNumber = C1FlexGrid3.Rows.Fixed To C1FlexGrid3.Rows.Count - 1 Step 1
-                ' The match is on the column 0 text containing the rule ID. Every matching row is
+                ' The match is on the column 0 value equal to the rule ID. Every matching row is
                 ' overwritten, and a new row is added only when none matched.
-                If C1FlexGrid3.GetDataDisplay(intUCRowNumber, 0).Contains(System.Convert.ToString(lngOBRulesID)) Then
+                If System.Convert.ToString(C1FlexGrid3.Item(intUCRowNumber, 0)) = System.Convert.ToString(lngOBRulesID) Then
                     blnFlagCreateNewLine = False
                     C1FlexGrid3.Item(intUCRowNumber, 1) = FormatNumber(dblFMLContribution, 2)
                 End If
@@ -243,7 +243,7 @@ Partial Friend Class PR_GTNEntries
             End If
         ElseIf RadioButton4.Checked Then
         Else
-            ' Remembers the Value of the entry before the one matching the current key and writes
+            ' Remembers the Key of the entry before the one matching the current key and writes
             ' that into the cell. A match on the first entry writes the current cell value back
             ' unchanged.
             Dim employeeCollection As System.Collections.IDictionary = C1FlexGrid6.Cols.Item(1).DataMap
@@ -259,7 +259,7 @@ Partial Friend Class PR_GTNEntries
                         C1FlexGrid6.Item(0, 2) = sCurrentEmployeeID
                         Exit For
                     End If
-                    sCurrentEmployeeID = EmployeeID.Value
+                    sCurrentEmployeeID = EmployeeID.Key
                 Next
             End If
         End If
