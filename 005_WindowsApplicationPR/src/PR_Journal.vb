@@ -95,6 +95,7 @@ Friend Class PR_Journal
 
             If _Report.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            _Report.Dispose()
 
         Catch ex As Exception
             MsgBox("ActOK Error - " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
