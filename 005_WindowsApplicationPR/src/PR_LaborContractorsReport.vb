@@ -62,10 +62,12 @@ Friend Class PR_LaborContractorsReport
                 ' sort index, state.
                 StrParameter1 = Me.c1DateEdit1.Text & "," & Me.C1DateEdit2.Text & ","
 
-                If C1FlexGrid6.GetDataDisplay(0, 1).Length <> 0 Then
+                ' Either column picks the subcontractor (by number or by name); the name column wins.
+                Dim intCol As Integer = If(C1FlexGrid6.GetDataDisplay(0, 2).Length <> 0, 2, 1)
+                If C1FlexGrid6.GetDataDisplay(0, intCol).Length <> 0 Then
                     ' The grid has a single row and no fixed rows, so row 0 is the entry; only the
                     ' first tab-separated field of the raw cell value is passed.
-                    StrEmpName = C1FlexGrid6(0, 1).ToString.Split(CChar(vbTab))
+                    StrEmpName = C1FlexGrid6(0, intCol).ToString.Split(CChar(vbTab))
                     StrParameter1 = StrParameter1 & StrEmpName(0) & ","
                 Else
                     ' An empty subcontractor still adds its comma, so the sort index and state
@@ -84,6 +86,8 @@ Friend Class PR_LaborContractorsReport
                 If rpt.ShowDialog() = DialogResult.OK Then
 
                 End If
+
+                rpt.Dispose()
 
             Catch ex As Exception
                 ' Any failure while building or showing the report leaves this dialog open.
