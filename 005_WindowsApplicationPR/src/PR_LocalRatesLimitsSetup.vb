@@ -87,7 +87,7 @@ Partial Friend Class PR_LocalRatesLimitsSetup
                     .LocalPercent = Summ.Percent, .LocalRate = Summ.Rate}
 
 
-            If Not q Is Nothing Then
+            If Not q Is Nothing AndAlso (q.Count > 0 OrElse g_strState <> "Massachusetts" OrElse (From p In dbcon.PR_LocalityRateInfo Where p.PR_LocalityCode.State = g_strState And p.Year = g_Year - 1).Any) Then
                 If q.Count > 0 Then
                     ' Column 1 holds the rate row Id here, which ActOk and DelLine_Click use to
                     ' find the record.
@@ -128,6 +128,7 @@ Partial Friend Class PR_LocalRatesLimitsSetup
                             C1FlexGrid4(rw, 4) = True
                             C1FlexGrid4(rw, 6) = True
                             C1FlexGrid4(rw, 7) = "0.000"
+                            rw += 1
                         Next
                     Case Else
 
@@ -181,7 +182,7 @@ Partial Friend Class PR_LocalRatesLimitsSetup
             ' After a previous-year copy, every row is inserted as a new rate. Otherwise a
             ' positive column 1 is an existing rate id, and 0 marks a row not yet saved, which is
             ' added only when it has a name.
-            If blnPrevInfoCopy Then
+            If blnPrevInfoCopy AndAlso C1FlexGrid4(i, 1) > 0 Then
                 AddPrevInfoStateLocalityRate(i)
             ElseIf C1FlexGrid4(i, 1) > 0 Then
                 UpdateStateLocalityRate(i)
@@ -323,6 +324,7 @@ Partial Friend Class PR_LocalRatesLimitsSetup
             conMenu.Show(C1FlexGrid4, New Point(e.X, e.Y))
             AddHandler conMenu.Items.Item(0).Click, New System.EventHandler(AddressOf AddItem_Click)
             AddHandler conMenu.Items.Item(1).Click, New System.EventHandler(AddressOf DelLine_Click)
+            AddHandler conMenu.Closed, Sub(s, a) Me.BeginInvoke(New MethodInvoker(AddressOf conMenu.Dispose))
 
         End If
     End Sub
@@ -377,8 +379,10 @@ Partial Friend Class PR_LocalRatesLimitsSetup
             rateInfo = (From f In dbcon.PR_LocalityRateInfo Where f.Id = id AndAlso f.Year = g_Year Select f).SingleOrDefault
             If rateInfo Is Nothing Then
                 Dim regisrest = (From c In dbcon.PR_LocalityCode Where c.Id = id Select c).SingleOrDefault
-                dbcon.PR_LocalityCode.DeleteOnSubmit(regisrest)
-                dbcon.SubmitChanges()
+                If regisrest IsNot Nothing AndAlso Not (From r In dbcon.PR_LocalityRateInfo Where r.IdLocalCode = id Select r).Any Then
+                    dbcon.PR_LocalityCode.DeleteOnSubmit(regisrest)
+                    dbcon.SubmitChanges()
+                End If
                 C1FlexGrid4.Rows.Remove(C1FlexGrid4.Row)
             Else
                 Dim strLocalName As String = rateInfo.PR_LocalityCode.LocalityName & ""
