@@ -44,7 +44,7 @@ Friend Class PR_MiscDeductionReport
         If ValidateEntries() = True Then
             Try
                 Dim strReportParameters As String = String.Empty
-                Dim frmPrintReport As New PR_ReportC1PrintDocument
+                Using frmPrintReport As New PR_ReportC1PrintDocument
                 g_ReportIndex = 76
                 ' Parameters are positional and comma-separated: start date, end date, employee,
                 ' sort index, six deduction values, then the check state, for 11 fields in all.
@@ -84,6 +84,7 @@ Friend Class PR_MiscDeductionReport
                 g_strReportParameters = strReportParameters
                 If frmPrintReport.ShowDialog = DialogResult.OK Then
                 End If
+                End Using
             Catch ex As Exception
                 MsgBox("Print report Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             End Try
