@@ -183,7 +183,7 @@ Partial Class PR_NTGEntries
                     iRow = C1FlexGrid5.Rows.Count - 1
                     C1FlexGrid5(iRow, 0) = C1FlexGrid2(iCtr, 0)
 
-                    Select Case C1FlexGrid2(iCtr, 4)
+                    Select Case C1FlexGrid2(iCtr, 2)
                         Case 0  'pretax
                             C1FlexGrid5(iRow, 3) = C1FlexGrid2(iCtr, 1)
                         Case 1  'bench
@@ -250,7 +250,7 @@ Partial Class PR_NTGEntries
         For iCtr = 0 To C1FlexGrid5.Rows.Count - 1
             'calculate the total
             dblTotal += Val(C1FlexGrid5(iCtr, 3))
-            dblGross += Val(C1FlexGrid5(iCtr, 6))
+            dblGross += Val(Replace(Convert.ToString(C1FlexGrid5(iCtr, 6)), Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, ""))
         Next
 
         'Setup the highlight style
