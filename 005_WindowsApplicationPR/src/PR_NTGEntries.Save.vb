@@ -133,9 +133,9 @@ Partial Class PR_NTGEntries
             ' database unchanged.
             If bln_pass Then
                 If IsNumeric(TextBox1.Text) Then
-                    ' First throws when no account matches. This block is outside the Catch, so
-                    ' that error, and any error from SubmitChanges, reaches the caller.
-                    Dim na = (From x In dbc.Main_CheckingAccounts Where x.Id.Equals(ComboBox2.SelectedValue)).First()
+                    ' FirstOrDefault gives Nothing when no account matches. This block is outside
+                    ' the Catch, so any error from SubmitChanges reaches the caller.
+                    Dim na = (From x In dbc.Main_CheckingAccounts Where x.Id.Equals(ComboBox2.SelectedValue)).FirstOrDefault()
                     If Not na Is Nothing Then
                         Dim myDblCheckingNumber As Double = Val(TextBox1.Text)
                         ' The last check number only moves forward. If it is 1050 and 1042 is
