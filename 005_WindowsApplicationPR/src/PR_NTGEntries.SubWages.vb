@@ -15,8 +15,7 @@ Partial Friend Class PR_NTGEntries
         Try
             Dim intRowIndex As Integer
             Dim strObjId As String
-            Dim objch As MyDatabaseContext
-            objch = New MyDatabaseContext(g_strConnectionString)
+            Using objch As New MyDatabaseContext(g_strConnectionString)
 
             ' Enhance performance by disabling object tracking
             objch.ObjectTrackingEnabled = False
@@ -25,7 +24,7 @@ Partial Friend Class PR_NTGEntries
                 strObjId = C1FlexGrid2.Item(intRowIndex, PR_Id.Description.Index)
                 ' Rows are matched to records by the description text in the grid. If several
                 ' records share an IdDescription, First uses whichever the query returns first.
-                Dim varPreTaxDedRecord As Object = objch.PR_PreTaxDeduction.Where(Function(PR_PreTaxDeduction) PR_PreTaxDeduction.IdDescription = strObjId).First()
+                Dim varPreTaxDedRecord As Object = objch.PR_PreTaxDeduction.Where(Function(PR_PreTaxDeduction) PR_PreTaxDeduction.IdDescription = strObjId).FirstOrDefault()
                 If Not varPreTaxDedRecord Is Nothing Then
 
                     ' The handling (TaxMethod) 0, 1 and 2 feeds the three type totals. Any other value adds to
@@ -113,7 +112,9 @@ Partial Friend Class PR_NTGEntries
                     End If
                 End If
             Next
+            End Using
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -125,8 +126,7 @@ Partial Friend Class PR_NTGEntries
         Try
             Dim intRowIndex As Integer
             Dim strObjId As String
-            Dim objch As MyDatabaseContext
-            objch = New MyDatabaseContext(g_strConnectionString)
+            Using objch As New MyDatabaseContext(g_strConnectionString)
 
             ' Enhance performance by disabling object tracking
             objch.ObjectTrackingEnabled = False
@@ -134,7 +134,7 @@ Partial Friend Class PR_NTGEntries
             ' Only data rows are read; fixed header rows are skipped.
             For intRowIndex = C1FlexGrid4.Rows.Fixed To C1FlexGrid4.Rows.Count - 1
                 strObjId = C1FlexGrid4.Item(intRowIndex, PR_Id.Description.Index)
-                Dim varPayTypeRecord As Object = objch.PR_PayType.Where(Function(PR_PayType) PR_PayType.IdDescription = strObjId).First()
+                Dim varPayTypeRecord As Object = objch.PR_PayType.Where(Function(PR_PayType) PR_PayType.IdDescription = strObjId).FirstOrDefault()
                 If Not varPayTypeRecord Is Nothing Then
                     ' This also writes the matched record's IdDescription into the PayType column,
                     ' so the grid is changed while totals are computed.
@@ -167,7 +167,9 @@ Partial Friend Class PR_NTGEntries
                     End If
                 End If
             Next
+            End Using
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
