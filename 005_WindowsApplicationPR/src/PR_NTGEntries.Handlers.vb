@@ -105,7 +105,7 @@ Partial Friend Class PR_NTGEntries
                         ' Hours:minutes entry, e.g. "7:30" gives 7 + 30/60 = 7.50.
                         dbTemp = CDec(Val(strArray(1)) / 60 + Val(strArray(0)))
                     Else
-                        dbTemp = FormatNumber(strTemp, 2, , , )
+                        If Decimal.TryParse(strTemp, Globalization.NumberStyles.Any, Nothing, dbTemp) Then dbTemp = Math.Round(dbTemp, 2, MidpointRounding.AwayFromZero)
                     End If
                     ' A zero result blanks the cell rather than showing 0.00.
                     If dbTemp = 0 Then
@@ -146,6 +146,7 @@ Partial Friend Class PR_NTGEntries
             ' A new menu is built on each right-click. Its handlers are attached after Show.
             AddHandler menu.Items(0).Click, AddressOf AddPreTaxType_Click
             AddHandler menu.Items(1).Click, AddressOf DeletePreTaxType_Click
+            AddHandler menu.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf menu.Dispose))
         End If
     End Sub
 
