@@ -9,7 +9,7 @@ Friend Class PR_NewEmployeeReport
         If ValidateEntries() Then
             Try
 
-                Dim frm As New PR_ReportC1PrintDocument
+                Using frm As New PR_ReportC1PrintDocument
                 g_ReportIndex = 10
 
                 ' Fields are positional and "|"-separated: from date, to date, state, then the
@@ -18,6 +18,7 @@ Friend Class PR_NewEmployeeReport
 
                 If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 End If
+                End Using
             Catch ex As Exception
                 MsgBox("unable to process report: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             End Try
