@@ -177,8 +177,9 @@ Friend Class PR_PostToGL
                 RetrieveTaxDepositsInformation(Me.C1FlexGrid1, datDate1, datDate2)
             End If
         Catch ex As Exception
-            ' Errors are dropped here; the grid keeps whatever rows were filled before the
-            ' failure.
+            ' Rows filled before the failure are removed so a partial set cannot be posted.
+            Me.C1FlexGrid1.Rows.Count = 1 'clear all data row
+            MsgBox("Unable to retrieve payroll information. Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             Exit Sub
         Finally
             Me.C1FlexGrid1.Subtotal(AggregateEnum.Clear)
