@@ -56,6 +56,8 @@ Friend Class PR_PrintBlankCheck
                 End If
             End With
         Catch ex As Exception
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
+            MsgBox("Problem occur : " & ex.Message, vbExclamation, g_MSGText)
         End Try
     End Sub
 #End Region
@@ -104,8 +106,8 @@ Friend Class PR_PrintBlankCheck
                 .Close()
             End With
         Catch ex As Exception
-            ' Only this routine reports failures. The other save routines discard exceptions
-            ' silently.
+            ' This routine and UpdateMiscDed report failures. The other save routines discard
+            ' exceptions silently.
             MsgBox("Problem occur : " & ex.Message, vbExclamation, g_MSGText)
         End Try
     End Sub
