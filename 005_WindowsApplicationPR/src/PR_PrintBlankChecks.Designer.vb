@@ -166,7 +166,7 @@ Partial Class PR_PrintBlankChecks
         Me.C1PdfDocument1.Security.AllowCopyContent = False
         Me.C1PdfDocument1.Security.AllowEditAnnotations = False
         Me.C1PdfDocument1.Security.AllowEditContent = False
-        Me.C1PdfDocument1.Security.OwnerPassword = "123"
+        Me.C1PdfDocument1.Security.OwnerPassword = System.Guid.NewGuid().ToString("N")
         Me.C1PdfDocument1.Security.UserPassword = "123"
         Me.C1PdfDocument1.UseFileCaching = False
         '
