@@ -274,7 +274,7 @@ Partial Class PR_PrintChecks
         End If
     End Sub
     Private Sub SaveScreenXMLInformation()
-
+        If Not File.Exists(g_strDatabasePath & g_strMyCompanyID & ".xml") Then Exit Sub
         Dim Area_1 = XDocument.Load(g_strDatabasePath & g_strMyCompanyID & ".xml")
         Dim q1 = From v In Area_1.Descendants(XName.Get("Page"))
         For Each e As XElement In q1
