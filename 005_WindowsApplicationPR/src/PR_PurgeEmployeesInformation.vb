@@ -43,7 +43,11 @@ Friend Class PR_PurgeEmployeesInformation
             Me.C1FlexGrid1.AutoSizeCols()
             Me.C1FlexGrid1.DrawMode = C1.Win.C1FlexGrid.DrawModeEnum.OwnerDraw
         Catch ex As Exception
-
+            Me.C1FlexGrid1.DataSource = Nothing
+            Using frmError As New ErrorForm
+                frmError.g_strTextMSG = ex.Message
+                frmError.ShowDialog()
+            End Using
         End Try
     End Sub
 
