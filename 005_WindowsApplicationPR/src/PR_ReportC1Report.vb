@@ -232,8 +232,8 @@ Friend Class PR_ReportC1Report
         c1r.DataSource.ConnectionString = g_strConnectionString
         ' This call passes its arguments in a different order from the other reports: company,
         ' begin, end, two numbers, then preparer and both dates again. The dates are turned into
-        ' text in the current culture's format.
-        strSQL = "pr_sp_PayrollReports '" & Replace(g_strMyCompanyName, "'", "''") & "','" & datBegin & "','" & datEnd & "', 4, 98, '" & Replace(m_ReportPreparerBy, "'", "''") & "','" & datBegin & "','" & datEnd & "'"
+        ' text in the culture-independent ISO 8601 sortable format.
+        strSQL = "pr_sp_PayrollReports '" & Replace(g_strMyCompanyName, "'", "''") & "','" & datBegin.ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "','" & datEnd.ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "', 4, 98, '" & Replace(m_ReportPreparerBy, "'", "''") & "','" & datBegin.ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "','" & datEnd.ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "'"
         c1r.DataSource.RecordSource = strSQL
 
     End Sub
@@ -264,7 +264,7 @@ Friend Class PR_ReportC1Report
 
         c1r.DataSource.ConnectionString = g_strConnectionString
         ' Sends only the two dates, without company or preparer.
-        strSQL = "pr_sp_PayrollReports '" & datBegin & "','" & datEnd & "', 6, 42"
+        strSQL = "pr_sp_PayrollReports '" & datBegin.ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "','" & datEnd.ToString("s", System.Globalization.CultureInfo.InvariantCulture) & "', 6, 42"
         c1r.DataSource.RecordSource = strSQL
 
     End Sub
@@ -413,11 +413,11 @@ Friend Class PR_ReportC1Report
                             Select New With _
                                 {
                                     .EmployeeName = e.LName & "," & e.FName,
-                                    .Address_Line1 = e.Main_AddressInfo.Address1 & "",
-                                    .Address_Line2 = e.Main_AddressInfo.Address2 & "",
-                                    .Address_City = e.Main_AddressInfo.City & "",
-                                    .Address_State = e.Main_AddressInfo.State & "",
-                                    .Address_Zip = e.Main_AddressInfo.Zip & ""
+                                    .Address_Line1 = If(e.Main_AddressInfo.Address1, ""),
+                                    .Address_Line2 = If(e.Main_AddressInfo.Address2, ""),
+                                    .Address_City = If(e.Main_AddressInfo.City, ""),
+                                    .Address_State = If(e.Main_AddressInfo.State, ""),
+                                    .Address_Zip = If(e.Main_AddressInfo.Zip, "")
                                 }).ToList()
                 For Each item In list
                     Dim dRow As DataRow = dtAddress.NewRow        ' Add Company Name
