@@ -3,6 +3,7 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 
 Friend Class PR_RiskClassSetup
     Dim m_intLine As Integer = 0
+    Dim m_blnRetrieveFailed As Boolean = False
 #Region "Prepare form data"
     Private Sub PrepareTable()
         ' Row 0 is the header, so a count of 1 means the grid holds no classes.
@@ -16,7 +17,7 @@ Friend Class PR_RiskClassSetup
         Me.VisualStyle = g_ProgramVisualStyle
         RetrieveRiskClassInfomation()
         ' If the selected year has no classes, offer to copy the previous year's setup.
-        If C1FlexGrid4.Rows.Count = 1 Then
+        If m_blnRetrieveFailed = False AndAlso C1FlexGrid4.Rows.Count = 1 Then
             GetPreviousRiskClassInfomation()
         End If
 
@@ -59,6 +60,7 @@ Friend Class PR_RiskClassSetup
             End If
 
         Catch ex As Exception
+            MsgBox("Copy Previous Risk Class Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
         End Try
     End Sub
@@ -95,6 +97,8 @@ Friend Class PR_RiskClassSetup
             End If
 
         Catch ex As Exception
+            m_blnRetrieveFailed = True
+            MsgBox("Retrieve Risk Class Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
         End Try
     End Sub
