@@ -77,6 +77,7 @@ Friend Class PR_SimpleIRAReport
             If appcrReport.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             End If 'endIf ShowDialog()
+            appcrReport.Dispose()
 
         Catch ex As Exception
             MsgBox("Error - " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
