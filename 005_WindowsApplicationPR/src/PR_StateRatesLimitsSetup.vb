@@ -763,13 +763,11 @@ For 2002 purposes the affected rates consisted of the former 1.0% and lower, 1.7
             UpdateStateID()
         End If
 
-        ' Existing rates are replaced, not edited in place. The delete must run before the insert,
-        ' because DeleteStateRates removes every row for this state and year and would also remove
-        ' the new ones.
+        ' Existing rates are replaced, not edited in place. AddNewRates marks every saved row for
+        ' this state and year for deletion and submits that together with the new rows.
         If NewStateRates = True Then
             AddNewRates()
         Else
-            DeleteStateRates()
             AddNewRates()
         End If
 
@@ -821,6 +819,14 @@ For 2002 purposes the affected rates consisted of the former 1.0% and lower, 1.7
         Try
             ' All rows go in one SubmitChanges, which LINQ to SQL runs in a single transaction, so
             ' the batch is stored whole or not at all.
+            If NewStateRates = False Then
+                Dim state As String = g_strState
+                Dim year As Integer = g_Year
+                Dim OldRates = From PR_StateTaxes In db.PR_StateTaxes Where (PR_StateTaxes.State = state) And (PR_StateTaxes.Year = year) Select PR_StateTaxes
+                For Each del In OldRates
+                    db.PR_StateTaxes.DeleteOnSubmit(del)
+                Next
+            End If
             db.SubmitChanges()
 
         Catch ex As Exception
