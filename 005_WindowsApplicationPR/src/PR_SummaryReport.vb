@@ -79,6 +79,7 @@ Friend Class PR_SummaryReport
                 g_strReportParameters = strReportParameters
                 If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 End If
+                frm.Dispose()
             Catch ex As Exception
                 MsgBox("Error on Display " & ex.Message, vbExclamation, g_MSGText)
             End Try
