@@ -1,5 +1,10 @@
 Class PR_TimecardReport
     Dim blnFlagShowEmployeeInfo As Boolean = True
+    Dim mnuLastContextMenu As ContextMenuStrip
+
+    Private Sub PR_TimecardReport_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If mnuLastContextMenu IsNot Nothing Then mnuLastContextMenu.Dispose()
+    End Sub
 
     Private Sub ActCancel_Click(sender As System.Object, e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
@@ -83,6 +88,7 @@ Class PR_TimecardReport
     Private Sub ActOk_Click(sender As System.Object, e As System.EventArgs) Handles ActOk.Click
         Try
             Dim sParameters As String = String.Empty
+            If Not ValidateEntries() Then Return
             Dim oPRReport As PR_ReportC1PrintDocument
             oPRReport = New PR_ReportC1PrintDocument
 
@@ -113,6 +119,7 @@ Class PR_TimecardReport
             If oPRReport.ShowDialog() = DialogResult.OK Then
 
             End If
+            oPRReport.Dispose()
 
         Catch ex As Exception
             MsgBox("PR TimeCard Report" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
@@ -140,7 +147,9 @@ Class PR_TimecardReport
     End Sub
     Private Sub C1FlexGrid2_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGrid2.MouseDown
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
+            If mnuLastContextMenu IsNot Nothing Then mnuLastContextMenu.Dispose()
             Dim mnuContextMenu As New ContextMenuStrip
+            mnuLastContextMenu = mnuContextMenu
             mnuContextMenu.Items.Add("Edit Time Entries")
             mnuContextMenu.Items.Add("Delete Time Entries")
             mnuContextMenu.Show(C1FlexGrid2, New Point(e.X, e.Y))
@@ -164,6 +173,7 @@ Class PR_TimecardReport
                 f1.Text = "Time card maintenance - Edit Entries"
                 If f1.ShowDialog() = DialogResult.OK Then
                 End If
+                f1.Dispose()
             End If
         Catch ex As Exception
 
@@ -207,7 +217,7 @@ Class PR_TimecardReport
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox("PR TimeCard Report" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
 
