@@ -9,6 +9,7 @@ Class PR_TimecardSettings
     Private Sub PR_TimecardSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.VisualStyle = g_ProgramVisualStyle
+        Me.KeyPreview = True
 
         RetrieveTimecardSettings()
 
