@@ -137,6 +137,7 @@ Friend Class PR_TipsCreditReport
                 g_strReportParameters = strSelection
                 If (frmReport.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 End If
+                frmReport.Dispose()
             Catch ex As Exception
                 MsgBox("Error during Credit Report." & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             End Try
