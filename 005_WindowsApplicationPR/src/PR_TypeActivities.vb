@@ -178,7 +178,7 @@ Class PR_TypeActivities
     End Sub
 
     ''' <summary>
-    ''' Errors here are swallowed silently, unlike the add methods, which show a message box.
+    ''' Errors here are shown in a message box, like the add methods.
     ''' </summary>
     Private Sub UpdatePayType()
         Try
@@ -187,7 +187,7 @@ Class PR_TypeActivities
 
             Dim flagstr As String = String.Empty
 
-            ' First throws if no row matches, and the empty Catch then leaves the form open with
+            ' First throws if no row matches, and the Catch then shows it and leaves the form open with
             ' nothing saved. So the IsNot Nothing check never sees Nothing.
             Dim UpdateData = (From bg In db.PR_PayType
                               Where bg.Id.Equals(Selected_ID)).First()
@@ -234,7 +234,7 @@ Class PR_TypeActivities
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub UpdatePreTaxType()
@@ -297,7 +297,7 @@ Class PR_TypeActivities
                 Me.Close()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
         End Try
     End Sub
@@ -398,7 +398,7 @@ Class PR_TypeActivities
                     RadioButton2.Checked = True
                 End If
             End If
-            ComboBox2.Text = activeRecord.TaxMethod
+            ComboBox2.SelectedIndex = activeRecord.TaxMethod
         Catch ex As Exception
 
         End Try
