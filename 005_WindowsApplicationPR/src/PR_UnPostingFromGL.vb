@@ -2,6 +2,12 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_UnPostingFromGL
 
+    Private m_RowMenu As ContextMenuStrip
+
+    Private Sub PR_UnPostingFromGL_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If m_RowMenu IsNot Nothing Then m_RowMenu.Dispose()
+    End Sub
+
     Private Sub ActCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActCancel.Click
         Me.Close()
     End Sub
@@ -47,7 +53,7 @@ Partial Class PR_UnPostingFromGL
             Me.C1FlexGridActivities.AutoSearch = C1.Win.C1FlexGrid.AutoSearchEnum.FromTop
 
         Catch ex As Exception
-
+            AMEMessageBoxShow(0, ex.Message)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -94,9 +100,12 @@ Partial Class PR_UnPostingFromGL
 
     Private Sub C1FlexGrid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1FlexGridActivities.MouseDown
         If C1FlexGridActivities.MouseRow > 0 And e.Button = Windows.Forms.MouseButtons.Right Then
+            C1FlexGridActivities.Row = C1FlexGridActivities.MouseRow
             If IsNothing(C1FlexGridActivities(C1FlexGridActivities.Row, 5)) Then
 
+                If m_RowMenu IsNot Nothing Then m_RowMenu.Dispose()
                 Dim ContextMenuStrip1 As New ContextMenuStrip
+                m_RowMenu = ContextMenuStrip1
                 ContextMenuStrip1.Items.Add("View Report")
                 ContextMenuStrip1.Items.Add("UnPost From G/L")
                 ContextMenuStrip1.Show(C1FlexGridActivities, New Point(e.X, e.Y))
