@@ -45,8 +45,12 @@ Friend Class PR_VacationAndSickReport
                 strReportCriteria = strReportCriteria & CheckBox1.CheckState & vbTab &
                     CheckBox2.CheckState
                 g_strReportParameters = strReportCriteria
-                If oReportForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                End If
+                Try
+                    If oReportForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    End If
+                Finally
+                    oReportForm.Dispose()
+                End Try
             Catch ex As Exception
                 MsgBox("Vacation and Sick Report " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             End Try
