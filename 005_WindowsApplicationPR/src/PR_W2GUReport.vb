@@ -9,6 +9,7 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Friend Class PR_W2GUReport
     Private m_Box_10_AmountOver As Single = 5000
     Private ht_company As New Hashtable
+    Private m_EditMenu As ContextMenuStrip = Nothing
     Private x As Integer = 0
     Private y As Integer = 0
 
@@ -84,7 +85,7 @@ Friend Class PR_W2GUReport
             Me.Cursor = Cursors.Default
             ' Rows.Count includes the one fixed header row, hence the minus one: 12 grid rows show
             ' "Employees: 11".
-            Label2.Text = "Employees: " + CStr(nItem - 1)
+            Label2.Text = "Employees: " + CStr(Math.Max(nItem - 1, 0))
         End Try
 
     End Sub
@@ -128,18 +129,21 @@ Friend Class PR_W2GUReport
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox("Edit W2 form error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
     Private Sub C1FlexGrid_MouseDown(sender As Object, e As MouseEventArgs) Handles C1FlexGrid1.MouseDown
         ' MouseRow 0 is the header row and -1 is outside the rows, so the menu opens only over
         ' data rows.
         If C1FlexGrid1.MouseRow > 0 And e.Button = MouseButtons.Right Then
-            Dim cms As New ContextMenuStrip()
-            cms.Items.Add("Edit W2 Form")
-            cms.Show(C1FlexGrid1, New Point(e.X, e.Y))
-            ' A new menu and a new handler are created on every right-click.
-            AddHandler cms.Items(0).Click, AddressOf Call_EditW2
+            ' The menu and its handler are created on the first right-click and reused afterwards.
+            If m_EditMenu Is Nothing Then
+                m_EditMenu = New ContextMenuStrip()
+                m_EditMenu.Items.Add("Edit W2 Form")
+                AddHandler m_EditMenu.Items(0).Click, AddressOf Call_EditW2
+            End If
+            C1FlexGrid1.Row = C1FlexGrid1.MouseRow
+            m_EditMenu.Show(C1FlexGrid1, New Point(e.X, e.Y))
         End If
     End Sub
     Private Sub Call_EditW2(sender As Object, e As System.EventArgs)
@@ -148,16 +152,25 @@ Friend Class PR_W2GUReport
         Try
             strResult = C1FlexGrid1.GetDataDisplay(C1FlexGrid1.Row, 1).ToString
             If strResult.Length > 0 Then
-                Dim obj As New PR_W2View
-                obj.m_W2FormID = strResult
+                If g_Year > 2025 Then
+                    Dim obj26 As New PR_W2View_26
+                    obj26.m_W2FormID = strResult
 
-                If obj.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    RetrieveEmployeesInformation()
+                    If obj26.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                        RetrieveEmployeesInformation()
+                    End If
+                Else
+                    Dim obj As New PR_W2View
+                    obj.m_W2FormID = strResult
+
+                    If obj.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                        RetrieveEmployeesInformation()
+                    End If
                 End If
             End If
 
         Catch ex As Exception
-
+            MsgBox("Edit W2 form error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
     End Sub
 
@@ -350,7 +363,7 @@ Friend Class PR_W2GUReport
                             rF.X = x + 45
                             C1PdfDocument1.DrawString(ht_company.Item(4), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 125 + ySpacing * rP
-                            C1PdfDocument1.DrawString(ht_company.Item(5) + ht_company.Item(6) + "\r" + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
+                            C1PdfDocument1.DrawString(ht_company.Item(5) + ht_company.Item(6) + vbCrLf + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 135 + ySpacing * rP
                             rF.X = x + 345
                             If Not IsNothing(oW2GU.goz_12d_Amount) AndAlso Val(oW2GU.goz_12d_Amount) > 0 Then
@@ -611,7 +624,7 @@ Friend Class PR_W2GUReport
                             rF.X = x + 45
                             C1PdfDocument1.DrawString(ht_company.Item(4), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 125 + ySpacing * rP
-                            C1PdfDocument1.DrawString(ht_company.Item(5) + ht_company.Item(6) + "\r" + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
+                            C1PdfDocument1.DrawString(ht_company.Item(5) + ht_company.Item(6) + vbCrLf + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 135 + ySpacing * rP
                             rF.X = x + 345
                             If Not IsNothing(oW2GU.goz_12d_Amount) AndAlso Val(oW2GU.goz_12d_Amount) > 0 Then
