@@ -50,7 +50,7 @@ Partial Friend Class PR_W2Report
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim dbcontent As New MyDatabaseContext(g_strConnectionString)
+            Using dbcontent As New MyDatabaseContext(g_strConnectionString)
 
             ' The width of 1000 keeps long values from being clipped horizontally. Only X and
             ' Y change per field after this.
@@ -153,7 +153,7 @@ Partial Friend Class PR_W2Report
                     Me.C1PdfDocument1.DrawString(ht_company(4), MyFont, Brushes.Black, rf, sf)
 
                     rf.Y = Y + 125 + glY * liCount
-                    Me.C1PdfDocument1.DrawString(ht_company(5) + "" + ht_company(6) + " " + ht_company(7), MyFont, Brushes.Black, rf, sf)
+                    Me.C1PdfDocument1.DrawString(ht_company(5) + " " + ht_company(6) + " " + ht_company(7), MyFont, Brushes.Black, rf, sf)
 
                     rf.Y = Y + 135 + glY * liCount
                     rf.X = X + 345
@@ -304,7 +304,7 @@ Partial Friend Class PR_W2Report
                     If Len(W2Info.Dol_Employers_StAddress) > 0 Then
 
                         Me.C1PdfDocument1.DrawString(W2Info.StateCode, MyFont, Brushes.Black, rf, sf)
-                        StrValue = W2Info.State & ""
+                        StrValue = W2Info.StateCode & ""
 
                         ' FirstOrDefault returns Nothing when no state code matches. Appending
                         ' "" when drawing turns that into an empty string instead of failing.
@@ -372,12 +372,15 @@ Partial Friend Class PR_W2Report
                 ' when no employee was drawn. That slot then stays empty on the page.
                 liCount += 1
             Next
+            End Using
 
 
         Catch ex As Exception
             ' Any exception stops the remaining rows. Pages already drawn stay in the
             ' document.
             MsgBox("Error - " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {sf, SSNFont, MyFont})
         End Try
 
     End Sub
