@@ -33,6 +33,7 @@ Partial Friend Class PR_W2Report
 
         Dim objSecurity As WELSANOR.MainSecurityManager
         objSecurity = New WELSANOR.MainSecurityManager
+        Dim db As MyDatabaseContext = Nothing
 
         Try
             Dim W2_ID As Long
@@ -40,7 +41,7 @@ Partial Friend Class PR_W2Report
             ' rec.X. The 1000 width keeps long values on one line.
             textFormat.LineAlignment = StringAlignment.Center
             textFormat.Alignment = StringAlignment.Near
-            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
+            db = New MyDatabaseContext(Utility.g_strConnectionString)
 
             rec = New RectangleF(x, y, 1000, 25)
 
@@ -57,11 +58,11 @@ Partial Friend Class PR_W2Report
                 W2_ID = C1FlexGrid1(IRow, 1)
 
                 Dim SWT As Object = (From chk As PR_W2Information In db.PR_W2Information
-                                     Where chk.Id.Equals(W2_ID)).First
+                                     Where chk.Id.Equals(W2_ID)).FirstOrDefault
                 If Not SWT Is Nothing Then
                     Dim strEmployee_ID As String = SWT.Id.ToString
                     Dim em As PR_EmployeeInfo = (From p In db.PR_EmployeeInfo
-                                                 Where p.Id.Equals(strEmployee_ID)).First
+                                                 Where p.Id.Equals(strEmployee_ID)).FirstOrDefault
                     If Not em Is Nothing Then
                         ' The page break comes before the third form is drawn, not after the
                         ' second, so no blank trailing page is added.
@@ -76,7 +77,7 @@ Partial Friend Class PR_W2Report
                         ' already on the page.
                         rec.Y = y + 33 + (ipagedropLine * iCount)
                         rec.X = x + 136
-                        strValue = IIf(SWT.Year, "2019", "")
+                        strValue = If(IsNothing(SWT.Year), "", SWT.Year.ToString)
 
                         C1PdfDocument1.DrawString(strValue, cf, Brushes.Black, rec, textFormat)
 
@@ -416,6 +417,9 @@ NextRow:
             ' Any failure ends the loop, so remaining rows are not drawn. Forms already drawn stay
             ' in the document.
             MsgBox("Paper Size Error !" + ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
+        Finally
+            If db IsNot Nothing Then db.Dispose()
+            m_PrintResources.AddRange(New IDisposable() {cf, cf1})
         End Try
 
     End Sub
