@@ -7,6 +7,8 @@ Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Class PR_W2Report
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
+    Private m_EditMenu As ContextMenuStrip = Nothing
+
     Private Sub PR_W2Report_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = g_ProgramVisualStyle
 
@@ -98,7 +100,7 @@ Partial Class PR_W2Report
             Me.Cursor = Cursors.Default
             ' Rows.Count includes the single fixed header row, so one is subtracted to show only
             ' data rows.
-            Me.Label2.Text = "Total Record(s): " + (m_count - 1).ToString
+            Me.Label2.Text = "Total Record(s): " + Math.Max(m_count - 1, 0).ToString
         End Try
     End Sub
 
@@ -118,6 +120,7 @@ Partial Class PR_W2Report
     End Sub
 
     Private Sub UpdateW2Form()
+        If Me.C1FlexGrid1.Row < Me.C1FlexGrid1.Rows.Fixed Then Exit Sub
         Dim str_W2FormID As String = Me.C1FlexGrid1.GetDataDisplay(Me.C1FlexGrid1.Row, 1).ToString
         str_W2FormID = Me.C1FlexGrid1.GetDataDisplay(Me.C1FlexGrid1.Row, 1).ToString
 
@@ -140,13 +143,14 @@ Partial Class PR_W2Report
         ' MouseRow above 0 excludes the header row and clicks outside any row. Only a right click
         ' opens the menu.
         If Me.C1FlexGrid1.MouseRow > 0 And e.Button = System.Windows.Forms.MouseButtons.Right Then
-            ' A new menu and handler are built on each right click. The item's click edits the
-            ' grid's current row, not necessarily the row under the mouse.
-            Dim cm As New ContextMenuStrip()
-            cm.Items.Add(msg_employee_w2_edit)
-            cm.Show(C1FlexGrid1, New Point(e.X, e.Y))
-
-            AddHandler cm.Items(0).Click, AddressOf Call_EditW2
+            ' The menu and its handler are built on the first right click and reused afterwards.
+            ' The item's click edits the grid's current row, not necessarily the row under the mouse.
+            If m_EditMenu Is Nothing Then
+                m_EditMenu = New ContextMenuStrip()
+                m_EditMenu.Items.Add(msg_employee_w2_edit)
+                AddHandler m_EditMenu.Items(0).Click, AddressOf Call_EditW2
+            End If
+            m_EditMenu.Show(C1FlexGrid1, New Point(e.X, e.Y))
         End If
 
     End Sub
@@ -165,21 +169,23 @@ Partial Class PR_W2Report
     End Sub
 
     Private Sub Retrieve_W_2(ByVal id As String)
-        Dim frmW2 As New PR_W2View()
+        Using frmW2 As New PR_W2View()
         frmW2.m_W2FormID = id
         ' The list reloads only when the view form returns OK, so a cancelled edit leaves the grid
         ' as it was.
         If frmW2.ShowDialog() = Windows.Forms.DialogResult.OK Then
             RetrieveEmployeesInformation()
         End If
+        End Using
     End Sub
 
     Private Sub Retrieve_W_2_26(ByVal id As String)
-        Dim frmW2 As New PR_W2View_26()
+        Using frmW2 As New PR_W2View_26()
         frmW2.m_W2FormID = id
         If frmW2.ShowDialog() = Windows.Forms.DialogResult.OK Then
             RetrieveEmployeesInformation()
         End If
+        End Using
     End Sub
 
     Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
@@ -191,11 +197,13 @@ Partial Class PR_W2Report
     Private Sub ActProcess_Click(sender As Object, e As EventArgs) Handles ActProcess.Click
         ' confirmation before deleting everything
         If Me.C1FlexGrid1.Rows.Count > 1 Then
-            With New ErrorForm()
+            Using dlgConfirm As New ErrorForm()
+            With dlgConfirm
                 .g_blnFlagYes = True
                 .g_strTextMSG = msg_generate_new_w2
                 If .ShowDialog() = System.Windows.Forms.DialogResult.Yes Then
-                    With New ErrorForm()
+                    Using dlgOverwrite As New ErrorForm()
+                    With dlgOverwrite
                         .g_strTextMSG = "This action will overwrite previous entry." & vbCrLf & msg_processed_prompt
                         .g_blnFlagYes = True
                         If .ShowDialog() = System.Windows.Forms.DialogResult.Yes Then
@@ -207,10 +215,12 @@ Partial Class PR_W2Report
 
 
                     End With
+                    End Using
                 End If
 
 
             End With
+            End Using
         Else
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             Module_W2.Process_W2_New()
