@@ -52,7 +52,12 @@ Partial Class PR_W2c
 			' print. The existence check covers a failed Save that wrote no file.
 			If System.IO.File.Exists(strFullFileName) = True Then _
 						My.Computer.FileSystem.DeleteFile(strFullFileName)
+			DisposePrintResources(m_PrintResources)
 		End Try
 	End Sub
+
+	' The fonts, formats and form images the forms draw with. The document reads them until it is
+	' saved, so ActPrint_Click disposes them after that.
+	Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 End Class

@@ -438,6 +438,8 @@ Partial Class PR_W2c
             ' Any exception stops the drawing. Fields already drawn stay on the page and the
             ' remaining ones are left blank. The message shows only the exception text.
             MsgBox("Error Printing: " & ext.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {scaleMoney, scaleSmall, stringFormat})
         End Try
 
 
