@@ -366,6 +366,8 @@ Partial Friend Class PR_W2c_23
             ' The exception message is appended directly after the fixed text with no separator.
             ' The PDF is left holding whatever was drawn before the failure.
             MsgBox("Error in printing Overlay for W2c form." + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {newFont, newFont8, strFormat})
         End Try
     End Sub
 
