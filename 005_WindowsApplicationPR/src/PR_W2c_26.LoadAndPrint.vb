@@ -62,8 +62,13 @@ Partial Class PR_W2c_26
             If File.Exists(filePatch) Then
                 My.Computer.FileSystem.DeleteFile(filePatch)
             End If
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
+
+    ' The fonts, formats and form images the forms draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 #End Region
 
 End Class

@@ -46,11 +46,11 @@ Partial Class PR_W2c_26
 
             ' When Panel1 is scrolled, WinForms moves its child controls, so their Location values
             ' include the scroll offset. Returning to the top before any Location is read keeps
-            ' printed positions the same wherever the user had scrolled. Only a negative vertical
-            ' position is checked, so a horizontal scroll is left as it is.
+            ' printed positions the same wherever the user had scrolled. A negative vertical
+            ' position or any horizontal scroll resets the panel.
             Dim picBounds As Rectangle = C1PictureBox1.Bounds
             Dim picLocation As Point = picBounds.Location
-            If picLocation.Y < 0 Then
+            If picLocation.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
             fmt.LineAlignment = StringAlignment.Center
@@ -466,6 +466,8 @@ Partial Class PR_W2c_26
             ' Any exception stops drawing at the field where it occurred. Fields drawn before it
             ' stay on the page, and the user sees only this message.
             MsgBox("Error on Printing PDF Form Information: (PR_W2c_26) " & vbNewLine & ex.Message, vbExclamation + vbOKOnly, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {pFont, sFont, fmt})
         End Try
 
 
