@@ -348,6 +348,7 @@ Class PR_W3c
                 C1PdfDocument1.DrawString(TextBox48.Text, oFont, Brushes.Black, oRect, sf)
 
                 oRect.X = Increase_Space + TextBox28.Location.X * DisplacementX
+                C1PdfDocument1.DrawString(TextBox28.Text, oFont, Brushes.Black, oRect, sf)
 
                 oRect.Y = Increase_Vertical + TextBox49.Location.Y * DisplacementY
                 oRect.X = Increase_Space + TextBox49.Location.X * DisplacementX
