@@ -151,7 +151,7 @@ Partial Friend Class WA_5208B
                 _Rec.X = X + 450
                 C1PdfDocument1.DrawString(UpdateStringField(C1FlexGrid1.Item(i, 6).ToString, AME_PrintFormatString._FormatTwo), _Font, Brushes.Black, _Rec, stringFormat)
 
-                _Total += FormatNumber(C1FlexGrid1.Item(i, 6).ToString.Replace(".", ""), 2)
+                _Total += FormatNumber(C1FlexGrid1.Item(i, 6).ToString, 2)
                 _Count = _Count + 1
                 ' When a page fills, its subtotal is drawn here. The check after the loop then
                 ' skips it, so it is never drawn twice.
@@ -182,6 +182,9 @@ Partial Friend Class WA_5208B
             If (System.IO.File.Exists(_SaveURL)) = True Then
                 My.Computer.FileSystem.DeleteFile(_SaveURL)
             End If
+            stringFormat.Dispose()
+            _FontTXT.Dispose()
+            _Font.Dispose()
         End Try
 
     End Sub
