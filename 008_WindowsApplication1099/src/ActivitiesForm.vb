@@ -21,7 +21,7 @@ Class ActivitiesForm
 
         End Select
 
-        If C1FlexGrid.Rows.Count > 0 Then
+        If C1FlexGrid.Rows.Count > C1FlexGrid.Rows.Fixed Then
 
             ' In vendor mode, Delete stays off; only entries can be deleted from this screen.
             If m_MyForm = AME_Form._Vendors Then
@@ -92,7 +92,7 @@ Class ActivitiesForm
 
 
         Catch ex As Exception
-
+            MsgBox("There was an error with the information, Error: " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -125,7 +125,7 @@ Class ActivitiesForm
             C1FlexGrid.AutoSizeCols()
 
         Catch ex As Exception
-
+            MsgBox("There was an error with the information, Error: " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -147,6 +147,7 @@ Class ActivitiesForm
                 If ReportPrintDialog.ShowDialog() = DialogResult.OK Then
 
                 End If
+                ReportPrintDialog.Dispose()
 
             Case AME_Form._Entries
                 Dim ReportPrintDialog = New Module1099_ReportC1PrintDocument
@@ -161,6 +162,7 @@ Class ActivitiesForm
                 If ReportPrintDialog.ShowDialog() = DialogResult.OK Then
 
                 End If
+                ReportPrintDialog.Dispose()
 
         End Select
 
@@ -194,6 +196,7 @@ Class ActivitiesForm
                 RetrieveVendorsInfomation()
 
             End If
+            AddVendor_Form.Dispose()
 
         Catch ex As Exception
 
@@ -211,11 +214,12 @@ Class ActivitiesForm
 
             If AddNewEntry_Form.ShowDialog() = DialogResult.OK Then
 
-                RetrieveEntriesInfomation()
+                UpdateScreen()
             End If
+            AddNewEntry_Form.Dispose()
 
         Catch ex As Exception
-
+            MsgBox("There was an error with the information, Error: " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -245,7 +249,9 @@ Class ActivitiesForm
                 End Select
 
             End If
+            ErrForm2.Dispose()
         End If
+        ErrForm.Dispose()
 
     End Sub
 
@@ -281,7 +287,7 @@ Class ActivitiesForm
             MyDB.Main_1099.DeleteOnSubmit(LocalQuery)
             MyDB.SubmitChanges()
 
-            RetrieveEntriesInfomation()
+            UpdateScreen()
 
         Catch ex As Exception
             MsgBox("There was an error with the information, Error: " & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
@@ -342,6 +348,7 @@ Class ActivitiesForm
                 RetrieveVendorsInfomation()
 
             End If
+            AddVendor_Form.Dispose()
 
             g_MyVendorID = Nothing
 
@@ -352,6 +359,8 @@ Class ActivitiesForm
     End Sub
 
     Private Sub UpdateEntry()
+
+        If C1FlexGrid.Row < C1FlexGrid.Rows.Fixed Then Exit Sub
 
         g_blnAddNewInformation = False
         ' These column numbers depend on the field order in RetrieveEntriesInfomation. Id, form
