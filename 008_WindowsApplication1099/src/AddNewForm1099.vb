@@ -74,7 +74,7 @@ Friend Class AddNewForm1099
             AMEMessageBoxShow(1, StringProtection.StringTable.GetString(190230))
             Return False
         End If
-        If String.IsNullOrEmpty(cmb1099Form.SelectedItem.ToString) Then
+        If cmb1099Form.SelectedItem Is Nothing OrElse String.IsNullOrEmpty(cmb1099Form.SelectedItem.ToString) Then
             AMEMessageBoxShow(2, StringProtection.StringTable.GetString(190238))
             Return False
         End If
