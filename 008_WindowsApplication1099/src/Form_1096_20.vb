@@ -379,6 +379,8 @@ Partial Friend Class Form_1096_20
 
         Catch ex As Exception
             MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            f.Dispose()
         End Try
     End Sub
 #End Region
@@ -584,7 +586,10 @@ Partial Friend Class Form_1096_20
             ' The temporary 1096.pdf is deleted even when drawing fails, and only after
             ' StartAndWaitProcess has returned.
             If IO.File.Exists(sTempFileName) = True Then My.Computer.FileSystem.DeleteFile(sTempFileName)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
+            f.Dispose()
+            titlef.Dispose()
+            If formImage IsNot Nothing Then formImage.Dispose()
         End Try
     End Sub
 #End Region
