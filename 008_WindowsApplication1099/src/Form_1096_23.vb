@@ -264,8 +264,8 @@ Partial Class Form_1096_23
                 C1PdfDocument1.DrawString("X", MyFont, Brushes.Black, Rect, sf)
             End If
 
-            ' A type not listed here leaves Rect where the last field was drawn, and the X on the
-            ' next line is drawn there.
+            ' A type not listed here gets no X.
+            Dim bTypeListed As Boolean = True
             Select Case cmb1099Form.SelectedItem.ToString()
                 Case "1099-A"
                     Rect.X = IncX + 108
@@ -318,8 +318,10 @@ Partial Class Form_1096_23
                 Case "1099-S"
                     Rect.X = IncX + 360
                     Rect.Y = IncY + FinalY
+                Case Else
+                    bTypeListed = False
             End Select
-            C1PdfDocument1.DrawString("X", MyFont, Brushes.Black, Rect, sf)
+            If bTypeListed Then C1PdfDocument1.DrawString("X", MyFont, Brushes.Black, Rect, sf)
 
             Rect.Y = IncY + 420
             Rect.X = IncX + 360
@@ -441,6 +443,7 @@ Partial Class Form_1096_23
                 C1PdfDocument1.DrawString("X", MyFont1, Brushes.Black, Rect, sf)
             End If
 
+            Dim bTypeListed As Boolean = True
             Select Case cmb1099Form.SelectedItem.ToString()
                 Case "1099-A"
                     Rect.X = IncX + 125
@@ -493,8 +496,10 @@ Partial Class Form_1096_23
                 Case "1099-S"
                     Rect.X = IncX + 370
                     Rect.Y = IncY + 335
+                Case Else
+                    bTypeListed = False
             End Select
-            C1PdfDocument1.DrawString("X", MyFont1, Brushes.Black, Rect, sf)
+            If bTypeListed Then C1PdfDocument1.DrawString("X", MyFont1, Brushes.Black, Rect, sf)
 
             Rect.Y = IncY + 420
             Rect.X = IncX + 360
@@ -518,7 +523,7 @@ Partial Class Form_1096_23
             ' The temporary PDF is deleted as soon as StartAndWaitProcess returns or an error
             ' occurs.
             If IO.File.Exists(strRetFilename) Then My.Computer.FileSystem.DeleteFile(strRetFilename)
-            C1PdfDocument1.Dispose()
+            C1PdfDocument1.Clear()
         End Try
 
     End Sub
