@@ -987,7 +987,8 @@ Friend Class Form_1096_26
             If File.Exists(strPdfName) Then
                 My.Computer.FileSystem.DeleteFile(strPdfName)
             End If
-            C1PdfDocument1.Dispose()
+            If imgPic IsNot Nothing Then imgPic.Dispose()
+            C1PdfDocument1.Clear()
         End Try
 
     End Sub
