@@ -202,7 +202,7 @@ Friend Class Form_1098
                     txtField13.Text = objMain_1099.Field13 & ""
                     txtField14.Text = objMain_1099.Field14 & ""
 
-                    CheckBox1.Checked = IIf(objMain_1099.Field7 = "STATE", True, False)
+                    CheckBox1.Checked = IIf(objMain_1099.Field7 = "STATE" OrElse objMain_1099.Field7 = "X", True, False)
 
                 End If
 
