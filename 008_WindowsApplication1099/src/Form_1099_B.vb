@@ -51,14 +51,13 @@ Partial Class Form_1099_B
             mainTable.Field30 = IIf(CheckBox9.Checked, "X", "")  'holder
             mainTable.Field31 = IIf(CheckBox10.Checked, "X", "") 'holder
             mainTable.Field32 = IIf(CheckBox11.Checked, "X", "") 'holder
-            ' Leave formats amounts with thousands separators, so commas are stripped first. Val
-            ' always reads "." as the decimal point and stops at the first character it cannot
-            ' read. For example, "1,234.50" becomes 1234.5, and empty text becomes 0.
-            mainTable.FederalAmount = CDec(Val(txtField4.Text.Replace(",", "")))
+            ' ToDecimal reads the box text in the current culture, as Leave formats it and the
+            ' print reads it. For example, "1,234.50" becomes 1234.5, and empty text becomes 0.
+            mainTable.FederalAmount = ToDecimal(txtField4.Text)
             mainTable.VendorBoxAmount = GetBoxAmount()
             ' TotalAmount is the sum of txtField1d and txtField13. For example, "1,000.00" and
             ' "250.00" give 1250.
-            mainTable.TotalAmount = CDec(Val(txtField1d.Text.Replace(",", "")) + Val(txtField13.Text.Replace(",", "")))
+            mainTable.TotalAmount = ToDecimal(txtField1d.Text) + ToDecimal(txtField13.Text)
             mainTable.CreateDate = Now
             ' Field33 and CheckBox12 are only written for years after 2018. For earlier years this
             ' insert leaves the field unset.
@@ -87,23 +86,23 @@ Partial Class Form_1099_B
             Case "1A"
                 ' Only the boxes listed here map to an amount control. Any other box number leaves
                 ' VendorBoxAmount at 0.
-                boxAmount = CDec(Val(txtField1d.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField1d.Text)
             Case "1B"
-                boxAmount = CDec(Val(txtField1e.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField1e.Text)
             Case "1C"
-                boxAmount = CDec(Val(txtField1g.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField1g.Text)
             Case "2"
-                boxAmount = CDec(Val(txtField4.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField4.Text)
             Case "3"
-                boxAmount = CDec(Val(txtField8.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField8.Text)
             Case "4"
-                boxAmount = CDec(Val(txtField9.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField9.Text)
             Case "5"
-                boxAmount = CDec(Val(txtField10.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField10.Text)
             Case "6"
-                boxAmount = CDec(Val(txtField11.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField11.Text)
             Case "7"
-                boxAmount = CDec(Val(txtField13.Text.Replace(",", "")))
+                boxAmount = ToDecimal(txtField13.Text)
         End Select
         Return boxAmount
     End Function
@@ -163,9 +162,9 @@ Partial Class Form_1099_B
                     If g_strYear > 2018 Then
                         .Field33 = IIf(CheckBox12.Checked, "X", "")
                     End If
-                    .FederalAmount = CDec(Val(txtField4.Text.Replace(",", "")))
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = CDec(Val(txtField1d.Text.Replace(",", "")) + Val(txtField13.Text.Replace(",", "")))
+                    .TotalAmount = ToDecimal(txtField1d.Text) + ToDecimal(txtField13.Text)
                     ' CreateDate is left as it was and only ChangedDate is updated.
                     .ChangedDate = Now
                 End With
@@ -377,7 +376,7 @@ Partial Class Form_1099_B
     ''***********************************************************
     Private Sub TextaAmountBox_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtField16_2.Leave, txtField16_1.Leave, txtField4.Leave, txtField11.Leave, txtField13.Leave, txtField10.Leave, txtField9.Leave, txtField8.Leave, txtField1g.Leave, txtField1f.Leave, txtField1e.Leave, txtField1d.Leave
         Try
-            ' CDec parses with the current culture, unlike Val on save. Empty text, a second "."
+            ' CDec parses with the current culture, like ToDecimal on save. Empty text, a second "."
             ' or other unparsable text throws and clears the box.
             Dim dblTotalAmount As Decimal = CDec(sender.Text)
             ' Decimal.Round uses banker's rounding. For example, 2.345 gives 2.34 and 1234.567
