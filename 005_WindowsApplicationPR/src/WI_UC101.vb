@@ -147,6 +147,8 @@ Friend Class WI_UC101
         Dim decTotalOutOfPocket As Decimal = 0
 
         Dim lngPage As Integer = 1
+        Dim _img1 As System.Drawing.Image = Nothing
+        Dim _img2 As System.Drawing.Image = Nothing
         Try
             Dim _pic1Bounds As Rectangle = C1PictureBox1.Bounds
             ' Text positions come from control Locations, which move when their container scrolls.
@@ -155,7 +157,7 @@ Friend Class WI_UC101
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
             ' The form image is stretched over the whole page and the values are drawn on top.
-            Dim _img1 As System.Drawing.Image = My.Resources.UCT_101
+            _img1 = My.Resources.UCT_101
             C1PdfDocument1.DrawImage(_img1, C1PdfDocument1.PageRectangle)
 
             _fmt.LineAlignment = StringAlignment.Center
@@ -261,7 +263,7 @@ Friend Class WI_UC101
                 End If
                 ' Insert At Second Page
                 C1PdfDocument1.NewPage()
-                Dim _img2 As System.Drawing.Image = My.Resources.UC_7823
+                _img2 = My.Resources.UC_7823
                 C1PdfDocument1.DrawImage(_img2, C1PdfDocument1.PageRectangle)
 
                 _fmt.LineAlignment = StringAlignment.Center
@@ -389,7 +391,6 @@ Friend Class WI_UC101
                     decTotalOutOfPocket += Me.C1FlexGrid1(i, 4)
                     lngLine = lngLine + 1
                 Next
-            End If
             ' This footer finishes the last page, which may hold 1 to 23 rows.
             _rect = New RectangleF(_intLeft, _intTop, 90, 25)
             _fmt.Alignment = StringAlignment.Far
@@ -409,6 +410,7 @@ Friend Class WI_UC101
 
             _rect.X = _intLeft + Me.TextBox40.Location.X * _fltRatio_x
             C1PdfDocument1.DrawString(Me.TextBox40.Text, _font, Brushes.Black, _rect, _fmt)
+            End If
 
             C1PdfDocument1.Save(_strPdfFile)
             '... Start and wait
@@ -416,6 +418,10 @@ Friend Class WI_UC101
         Catch ex As Exception
             MsgBox("删除文件失败" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
+            If _img1 IsNot Nothing Then _img1.Dispose()
+            If _img2 IsNot Nothing Then _img2.Dispose()
+            _font.Dispose()
+            _fontSmall.Dispose()
             ' ... Delete
             If File.Exists(_strPdfFile) Then
                 My.Computer.FileSystem.DeleteFile(_strPdfFile)
