@@ -119,7 +119,7 @@ Friend Class WI_WT_7
 
         Dim rcBound As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As StringFormat
-        Dim imgPrintImage As Image
+        Dim imgPrintImage As Image = Nothing
         Try
             ' 이 부분에 출력하고자 하는 이미지의 위치를 지정해줍니다
             Dim rect As Rectangle = C1PictureBox1.Bounds '' 화면에 디스플레이되는 범위를 구함.
@@ -236,6 +236,9 @@ Friend Class WI_WT_7
             If IO.File.Exists(strPDFFile) = True Then
                 My.Computer.FileSystem.DeleteFile(strPDFFile)
             End If
+            If imgPrintImage IsNot Nothing Then imgPrintImage.Dispose()
+            fontTitle.Dispose()
+            fontHead.Dispose()
         End Try
     End Sub
 End Class
