@@ -160,7 +160,7 @@ Friend Class Form_Print1099
                 If System.IO.File.Exists(filename) Then
                     My.Computer.FileSystem.DeleteFile(filename)
                 End If
-                C1PdfDocument1.Dispose()
+                C1PdfDocument1.Clear()
             End Try
 
         End If
