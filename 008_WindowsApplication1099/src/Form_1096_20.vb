@@ -296,8 +296,8 @@ Partial Friend Class Form_1096_20
 
             Dim str1099Form As String
             str1099Form = cmb1099Form.SelectedItem.ToString()
-            ' Each type shown in the combo needs its own branch here. Otherwise the "X" is drawn
-            ' at whatever position the previous field left in iTempXPos and iTempYPos.
+            ' Each type shown in the combo needs its own branch here. Otherwise no "X" is drawn
+            ' for that type.
             If str1099Form = "MISC" Then 'MISC
                 iTempXPos = iXPos + 115
                 iTempYPos = iYPos + 270
@@ -351,11 +351,13 @@ Partial Friend Class Form_1096_20
             ElseIf str1099Form = "MISC14" Then 'MISC14
                 iTempXPos = iXPos + 330
                 iTempYPos = iYPos + 325
+            Else
+                str1099Form = Nothing
             End If
 
             rectf.Y = iTempYPos
             rectf.X = iTempXPos
-            C1PdfDocument1.DrawString("X", f, Brushes.Black, rectf, format)
+            If str1099Form IsNot Nothing Then C1PdfDocument1.DrawString("X", f, Brushes.Black, rectf, format)
 
 
             iTempYPos = iYPos + 405
@@ -557,11 +559,13 @@ Partial Friend Class Form_1096_20
             ElseIf str1099Form = "MISC14" Then 'MISC14
                 iTempXPos = iXPos + 340
                 iTempYPos = iYPos + 346
+            Else
+                str1099Form = Nothing
             End If
 
             rectf.Y = iTempYPos
             rectf.X = iTempXPos
-            C1PdfDocument1.DrawString("X", f, Brushes.Black, rectf, format)
+            If str1099Form IsNot Nothing Then C1PdfDocument1.DrawString("X", f, Brushes.Black, rectf, format)
 
             iTempYPos = iYPos + 420
             iTempXPos = iXPos + 360
