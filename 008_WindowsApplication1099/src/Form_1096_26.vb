@@ -895,6 +895,7 @@ Friend Class Form_1096_26
 
             ' The Case labels must match the combo item text exactly. If nothing matches, rect
             ' keeps TextBox7's position and the "x" prints there.
+            Dim blnTypeListed As Boolean = True
             Select Case cmb1099Form.SelectedItem.ToString
                 Case "1099MISC"
                     ' Subtracting 5 after scaling moves the "x" up to sit inside the printed box.
@@ -948,9 +949,11 @@ Friend Class Form_1096_26
                 Case "5498"
                     rect.Y = intTop + (CDec(RadioButton15.Location.Y) * DefaultY) - 5
                     rect.X = intLeft + (CDec(RadioButton15.Location.X) * DefaultX)
+                Case Else
+                    blnTypeListed = False
             End Select
 
-            C1PdfDocument1.DrawString("x",
+            If blnTypeListed Then C1PdfDocument1.DrawString("x",
                                          fontSmall,
                                          Brushes.Black,
                                          rect,
