@@ -325,6 +325,9 @@ Friend Class WA_5208A
             MsgBox("Unable to write the copy." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
             If IO.File.Exists(strPrintFile) Then My.Computer.FileSystem.DeleteFile(strPrintFile)
+            fmt.Dispose()
+            textFont.Dispose()
+            textFont2.Dispose()
         End Try
     End Sub
 End Class
