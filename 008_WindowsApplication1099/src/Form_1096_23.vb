@@ -340,6 +340,8 @@ Partial Class Form_1096_23
             Process.Start(strRetFilename)
         Catch ex As Exception
             MsgBox("Error occured while creating Fed 1096 Form..." + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            MyFont.Dispose()
         End Try
 
     End Sub
@@ -524,6 +526,9 @@ Partial Class Form_1096_23
             ' occurs.
             If IO.File.Exists(strRetFilename) Then My.Computer.FileSystem.DeleteFile(strRetFilename)
             C1PdfDocument1.Clear()
+            MyFont1.Dispose()
+            MyFont2.Dispose()
+            If pic IsNot Nothing Then pic.Dispose()
         End Try
 
     End Sub
