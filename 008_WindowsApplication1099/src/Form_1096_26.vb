@@ -673,6 +673,8 @@ Friend Class Form_1096_26
 
         Catch ex As Exception
             MsgBox("An error occurred printing the 1096 form: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            fontSmall.Dispose()
         End Try
 
     End Sub
@@ -893,8 +895,8 @@ Friend Class Form_1096_26
                                          rect,
                                          sf)
 
-            ' The Case labels must match the combo item text exactly. If nothing matches, rect
-            ' keeps TextBox7's position and the "x" prints there.
+            ' The Case labels must match the combo item text exactly. If nothing matches, no
+            ' "x" is printed.
             Dim blnTypeListed As Boolean = True
             Select Case cmb1099Form.SelectedItem.ToString
                 Case "1099MISC"
@@ -992,6 +994,8 @@ Friend Class Form_1096_26
             End If
             If imgPic IsNot Nothing Then imgPic.Dispose()
             C1PdfDocument1.Clear()
+            fontSmall.Dispose()
+            fontBig.Dispose()
         End Try
 
     End Sub
