@@ -8,6 +8,7 @@ Partial Class PR_TaxDeposit
     ''' selects the lists do not query before both lists are ready.
     ''' </summary>
     Private m_blnFlagRetriveInfo As Boolean = False
+    Private m_cmGrid As ContextMenuStrip
 
     Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()
@@ -54,7 +55,7 @@ Partial Class PR_TaxDeposit
         Try
             Dim strReportParemeters As String = String.Empty
 
-            Dim dialogPreview As New PR_ReportC1PrintDocument
+            Using dialogPreview As New PR_ReportC1PrintDocument
 
             g_ReportIndex = 6
 
@@ -65,6 +66,7 @@ Partial Class PR_TaxDeposit
             If dialogPreview.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox("Error while preview report: " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
@@ -202,7 +204,9 @@ Partial Class PR_TaxDeposit
 
     Private Sub C1FlexGrid1_MouseDown(sender As Object, e As MouseEventArgs) Handles C1FlexGrid1.MouseDown
         If (e.Button = MouseButtons.Right) Then
-            Dim cm As New ContextMenuStrip
+            If m_cmGrid IsNot Nothing Then m_cmGrid.Dispose()
+            m_cmGrid = New ContextMenuStrip
+            Dim cm As ContextMenuStrip = m_cmGrid
 
             ' Add a menu item.
             cm.Items.Add("Add Tax Deposit")
@@ -210,6 +214,7 @@ Partial Class PR_TaxDeposit
             ' Change, Delete and Print are offered only over a data row. Their handlers are bound
             ' by position 1 to 3, so the order of Items.Add matters.
             If C1FlexGrid1.MouseRow > 0 Then
+                C1FlexGrid1.Row = C1FlexGrid1.MouseRow
 
                 ' Add a menu item.
                 cm.Items.Add("Change Tax Deposit")
@@ -248,13 +253,13 @@ Partial Class PR_TaxDeposit
             Exit Sub
         Else
             ' Deleting takes two separate Yes answers.
-            Dim frm As New ErrorForm
+            Using frm As New ErrorForm
             With frm
                 .g_blnFlagYes = True
                 .g_strTextMSG = "All related Payroll Theck Register information associated with this tax info will be deleted!"
                 If .ShowDialog() = System.Windows.Forms.DialogResult.Yes Then
 
-                    Dim frm1 As New ErrorForm
+                    Using frm1 As New ErrorForm
                     With frm1
                         .g_strTextMSG = "Confirm to delete tax deposit information."
                         .g_blnFlagYes = True
@@ -269,8 +274,10 @@ Partial Class PR_TaxDeposit
 
                         End If
                     End With
+                    End Using
                 End If
             End With
+            End Using
 
         End If
     End Sub
@@ -292,12 +299,13 @@ Partial Class PR_TaxDeposit
             Dim strTaxInfoID As String = Me.C1FlexGrid1.GetDataDisplay(Me.C1FlexGrid1.Row, 1).ToString
 
             Cursor.Current = Cursors.WaitCursor
-            Dim frm As New PR_AddNewTaxDeposit
+            Using frm As New PR_AddNewTaxDeposit
             frm.Text = "Modify Tax Deposit"
             frm.m_taxdepositID = strTaxInfoID
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 RetrieveTaxDepositInformation()
             End If
+            End Using
         End If
 
     End Sub
@@ -306,11 +314,12 @@ Partial Class PR_TaxDeposit
 
         Cursor.Current = Cursors.WaitCursor
 
-        Dim frm As New PR_AddNewTaxDeposit
+        Using frm As New PR_AddNewTaxDeposit
         frm.Text = "Add New Tax Deposit"
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             RetrieveTaxDepositInformation()
         End If
+        End Using
     End Sub
 
     Private Sub ActPrintCheck_Click(sender As Object, e As EventArgs)
@@ -325,5 +334,9 @@ Partial Class PR_TaxDeposit
         If m_blnFlagRetriveInfo = True Then
             CalculateTotal()
         End If
+    End Sub
+
+    Private Sub PR_TaxDeposit_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If m_cmGrid IsNot Nothing Then m_cmGrid.Dispose()
     End Sub
 End Class
