@@ -28,6 +28,7 @@ Partial Friend Class PR_DirectDepositACHFile
             ' with spaces.
             Dim sortedTaxBank = (From i In dbContext.PR_TaxDirectDepositInfo Order By i.Id Descending
                                Select New With {i.FederalTax, i.RoutingNumber, i.AccountNumber, i.State}).ToList
+            dbContext.Dispose()
 
             If sortedTaxBank.Count > 0 Then
                 For i As Integer = 0 To sortedTaxBank.Count - 1
