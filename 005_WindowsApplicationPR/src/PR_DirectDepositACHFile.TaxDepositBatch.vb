@@ -197,9 +197,9 @@ Partial Friend Class PR_DirectDepositACHFile
 
             End If
         Catch ex As Exception
-            ' Any exception ends the method after a message. Lines already appended stay in the
-            ' text box, and the ByRef counters keep the increments made up to that point.
-            AMEMessageBoxShow(0, ex.Message)
+            ' Passed on to CreateACHFile, which shows it and clears the text so no partial file
+            ' is saved.
+            Throw
 
         End Try
     End Sub
