@@ -177,9 +177,9 @@ Partial Class PR_DirectDepositACHFile
                 End If
             Next
         Catch ex As Exception
-            ' An exception stops the remaining employees. Lines already appended and totals
-            ' already updated stay as they are.
-            AMEMessageBoxShow(0, ex.Message)
+            ' Passed on to CreateACHFile, which shows it and clears the text so no partial file
+            ' is saved.
+            Throw
         End Try
     End Sub
 End Class
