@@ -176,6 +176,7 @@ Partial Class PR_DirectDepositACHFile
                     Next
                 End If
             Next
+            dbContext.Dispose()
         Catch ex As Exception
             ' Passed on to CreateACHFile, which shows it and clears the text so no partial file
             ' is saved.
