@@ -242,10 +242,16 @@ Partial Class PR_Employee
          MsgBox("" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
       Finally
          If bUpdate = True Then
+            ' A failed submit is reported here; the follow-up updates and Close are then skipped.
+            Try
+               db.SubmitChanges()
+            Catch ex As Exception
+               bUpdate = False
+               MsgBox("" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+            End Try
+         End If
+         If bUpdate = True Then
             Dim tmpID As Integer
-            ' An exception here is not handled by the Catch above, so the follow-up updates and
-            ' Close are skipped.
-            db.SubmitChanges()
             ' The ids are the ones the database gave the rows (the address is linked through its
             ' entity): GetNextIdentityNumber's query is one of the hidden strings.
             empID = newEmp.Id
