@@ -102,7 +102,7 @@ Class PR_QuickEntry
                 Dim strRate As String
                 strRate = Me.C1FlexGrid1.Item(e.Row, e.Col).ToString.Trim & ""
                 ' For example, "12.5" becomes "12.50".
-                Me.C1FlexGrid1.Item(e.Row, e.Col) = FormatNumber(strRate, 2)
+                Me.C1FlexGrid1.Item(e.Row, e.Col) = If(IsNumeric(strRate), FormatNumber(strRate, 2), "")
 
             Case 6, 7, 8, 9, 10, 11 ' hours
                 Dim strHoursTemp As String
