@@ -216,10 +216,16 @@ Module Module_PayrollDatabaseUpdate
     End Sub
 
     Friend Sub UpdateIDInt(EmployeeId As Long, IdInt As Integer)
-        Using Gdb = New MyDatabaseContext(g_strConnectionString)
-            ' Both values are numeric types, so they appear in the SQL as plain numbers.
-            Gdb.ExecuteCommand("UPDATE PR_EmployeePersonnel SET Id_Int = " & IdInt & " WHERE Id = " & EmployeeId)
-        End Using
+        ' A database without the PR_EmployeePersonnel table keeps no Id_Int; the employee's save
+        ' goes on without it.
+        Try
+            Using Gdb = New MyDatabaseContext(g_strConnectionString)
+                ' Both values are numeric types, so they appear in the SQL as plain numbers.
+                Gdb.ExecuteCommand("UPDATE PR_EmployeePersonnel SET Id_Int = " & IdInt & " WHERE Id = " & EmployeeId)
+            End Using
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Friend Sub UpdatePayTypeTable()
