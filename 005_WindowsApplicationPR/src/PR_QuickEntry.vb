@@ -200,6 +200,7 @@ Class PR_QuickEntry
             CMenu.Show(Me.C1FlexGrid1, New Point(e.X, e.Y))
             ' Show returns at once, so attaching the handler after it still catches the click.
             AddHandler CMenu.Items(0).Click, AddressOf PrintReport_Line_Click
+            AddHandler CMenu.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf CMenu.Dispose))
         End If
     End Sub
 
