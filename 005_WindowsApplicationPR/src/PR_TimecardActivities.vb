@@ -731,6 +731,7 @@ Partial Class PR_TimecardActivities
             ' ContextMenuStrip.Show does not block, so attaching the handler after showing still
             ' catches the click.
             AddHandler cms.Items(0).Click, AddressOf ActAdd_Click
+            AddHandler cms.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf cms.Dispose))
 
         End If
     End Sub
