@@ -141,6 +141,7 @@ Friend Class VA_15
             End Try
         Finally
             ' Finally also removes a file left by a failed draw or viewer.
+            imgReport.Dispose()
             If File.Exists(strReportPath) Then
                 My.Computer.FileSystem.DeleteFile(strReportPath)
             End If
