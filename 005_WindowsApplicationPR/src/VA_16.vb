@@ -58,7 +58,7 @@ Friend Class VA_16
         Dim fx As Single = 0.725, fy As Single = 0.71  'Stride
         Dim rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
-        Dim image As Image
+        Dim image As Image = Nothing
 
         Me.C1PictureBox1.Focus()
         ' Clears the document so a second Print does not draw over the content of the first.
@@ -162,6 +162,8 @@ Friend Class VA_16
             If File.Exists(strTargetFileName) = True Then
                 My.Computer.FileSystem.DeleteFile(strTargetFileName)
             End If
+            If image IsNot Nothing Then image.Dispose()
+            MyPdfFont.Dispose()
         End Try
     End Sub
 End Class
