@@ -128,7 +128,7 @@ Friend Class VA_6
     ''' designer moves its value on paper.
     ''' </summary>
     Private Sub PrintReport()
-        Dim font As New Font(MSGKeyError, 11)
+        Dim font As New Font("Tahoma", 11)
         Dim SpaceTop As Single
         Dim SpaceLeft As Single
         Dim TopMargin As Single
@@ -350,6 +350,7 @@ Friend Class VA_6
             If System.IO.File.Exists(FileSource) Then
                 My.Computer.FileSystem.DeleteFile(FileSource)
             End If
+            LoadImage.Dispose()
         End Try
     End Sub
 
