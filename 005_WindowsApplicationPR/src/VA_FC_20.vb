@@ -222,6 +222,8 @@ Friend Class VA_FC_20
             If System.IO.File.Exists(PdfFile) = True Then
                 My.Computer.FileSystem.DeleteFile(PdfFile)
             End If
+            lfont.Dispose()
+            m_Image.Dispose()
         End Try
 
 
