@@ -208,7 +208,7 @@ Friend Class VA_FC_21
                     SF.Alignment = StringAlignment.Far
                     _Rect.Y = Y0 + TextBox17.Location.Y * _rZoomY + _OfSetRow * _j
                     _Rect.X = X0 + TextBox17.Location.X * _rZoomX
-                    C1PdfDocument1.DrawString(FormatNumber(Me.C1FlexGrid1.Item(i, 5), 2).ToString.Replace("(", ""), _FontReport, Brushes.Black, _Rect, SF)
+                    C1PdfDocument1.DrawString(FormatNumber(Me.C1FlexGrid1.Item(i, 5), 2).ToString.Replace(")", ""), _FontReport, Brushes.Black, _Rect, SF)
 
                     _j += 1
                 Next
@@ -223,6 +223,8 @@ Friend Class VA_FC_21
             ' Runs after success or failure, so the temp PDF is removed once the viewer call
             ' returns.
             If System.IO.File.Exists(tmpReportFileName) Then My.Computer.FileSystem.DeleteFile(tmpReportFileName)
+            imgPicture.Dispose()
+            _FontReport.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -239,6 +241,7 @@ Friend Class VA_FC_21
         Dim _Rect As RectangleF
         Dim SF As StringFormat
         Dim imgPicture As System.Drawing.Image
+        Dim imgPicture2 As System.Drawing.Image = Nothing
 
         Const X0 As Integer = 0
         Const Y0 As Integer = 0
@@ -345,8 +348,8 @@ Friend Class VA_FC_21
             C1PdfDocument1.NewPage()
             ' in giấy In 2
             _j = 0
-            imgPicture = My.Resources.VA_FC21_21_2
-            C1PdfDocument1.DrawImage(imgPicture, C1PdfDocument1.PageRectangle)
+            imgPicture2 = My.Resources.VA_FC21_21_2
+            C1PdfDocument1.DrawImage(imgPicture2, C1PdfDocument1.PageRectangle)
             SF.LineAlignment = StringAlignment.Center
             SF.Alignment = StringAlignment.Near
             _Rect = New RectangleF(X0, Y0, 1000, 25)
@@ -363,9 +366,23 @@ Friend Class VA_FC_21
             C1PdfDocument1.DrawString(Me.TextBox9.Text, _FontReport, Brushes.Black, _Rect, SF)
 
             _OfSetRow = 58
-            ' All rows after the sixth go on the second sheet, with rows 58 apart from a fixed top
-            ' of 110 in page units.
+            ' Rows after the sixth go on later sheets, ten to a sheet, with rows 58 apart from a
+            ' fixed top of 110 in page units.
             For i As Int32 = 6 To C1FlexGrid1.Rows.Count - 1
+                If _j = 10 Then
+                    C1PdfDocument1.NewPage()
+                    _j = 0
+                    C1PdfDocument1.DrawImage(imgPicture2, C1PdfDocument1.PageRectangle)
+                    SF.Alignment = StringAlignment.Near
+                    _Rect = New RectangleF(X0, Y0, 1000, 25)
+                    _Rect.X = X0 + TextBox7.Location.X * _rZoomX
+                    _Rect.Y = Y0 + 68
+                    C1PdfDocument1.DrawString(Me.TextBox7.Text, _FontReport, Brushes.Black, _Rect, SF)
+                    _Rect.X = X0 + TextBox8.Location.X * _rZoomX
+                    C1PdfDocument1.DrawString(Me.TextBox8.Text, _FontReport, Brushes.Black, _Rect, SF)
+                    _Rect.X = X0 + TextBox9.Location.X * _rZoomX
+                    C1PdfDocument1.DrawString(Me.TextBox9.Text, _FontReport, Brushes.Black, _Rect, SF)
+                End If
                 _Rect = New RectangleF(X0, Y0, 1000, 25)
                 SF.LineAlignment = StringAlignment.Center
                 SF.Alignment = StringAlignment.Near
@@ -391,8 +408,10 @@ Friend Class VA_FC_21
 
                 _j += 1
             Next i
-            ' The page count and total are repeated on the second sheet at the same positions as
-            ' on page one.
+            ' The page count and total are repeated on the last sheet at the same positions as
+            ' on page one, so the width and alignment of page one are set again.
+            _Rect = New RectangleF(X0, Y0, 1000, 25)
+            SF.Alignment = StringAlignment.Near
             _Rect.Y = Y0 + TextBox12.Location.Y * _rZoomY
             _Rect.X = X0 + TextBox12.Location.X * _rZoomX
             C1PdfDocument1.DrawString(Me.TextBox12.Text, _FontReport, Brushes.Black, _Rect, SF)
@@ -417,6 +436,9 @@ Friend Class VA_FC_21
         Finally
             ' Same cleanup as the one-page print.
             If System.IO.File.Exists(tmpReportFileName) Then My.Computer.FileSystem.DeleteFile(tmpReportFileName)
+            imgPicture.Dispose()
+            _FontReport.Dispose()
+            If imgPicture2 IsNot Nothing Then imgPicture2.Dispose()
         End Try
     End Sub
 #End Region
