@@ -225,6 +225,7 @@ Friend Class PR_RiskClassSetup
             Sub_Menu.Show(C1FlexGrid4, New Point(e.X, e.Y))
             AddHandler Sub_Menu.Items(0).Click, AddressOf AddItem_Click
             AddHandler Sub_Menu.Items(1).Click, AddressOf DelLine_Click
+            AddHandler Sub_Menu.Closed, Sub(s, a) Me.BeginInvoke(New MethodInvoker(AddressOf Sub_Menu.Dispose))
         End If
     End Sub
 
