@@ -2,6 +2,8 @@ Imports C1.Win.C1FlexGrid
 
 Class PR_ListEntries
 
+    Private m_GridMenu As ContextMenuStrip
+
     Private Sub RetrieveCheckInfomation()
         If IsDate(c1DateEdit1.Text) And IsDate(C1DateEdit2.Text) = True Then
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -88,7 +90,9 @@ Class PR_ListEntries
         ' selected row (C1FlexGrid1.Row), not on the row under the mouse.
         If C1FlexGrid1.MouseRow > 0 And e.Button = MouseButtons.Right Then
             ' Sets the context menu for the object 
+            If m_GridMenu IsNot Nothing Then m_GridMenu.Dispose()
             Dim myCMS As New ContextMenuStrip
+            m_GridMenu = myCMS
             myCMS.Items.Add("Change")
             myCMS.Items.Add("Delete")
             myCMS.Items.Add("Delete All Rows in Grid")
@@ -185,20 +189,22 @@ Class PR_ListEntries
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         If blnFlag Then
-            Dim newForm As PR_EditCheck = New PR_EditCheck
+            Using newForm As PR_EditCheck = New PR_EditCheck
             newForm.g_EntriesID = id
             If newForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 RetrieveCheckInfomation()
             End If
+            End Using
         Else
 
-            Dim newForm As PR_ATFEntriesNew = New PR_ATFEntriesNew
+            Using newForm As PR_ATFEntriesNew = New PR_ATFEntriesNew
             newForm.Text = "View ATF Check"
             newForm.g_EntriesID = id
 
             If newForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 RetrieveCheckInfomation()
             End If
+            End Using
         End If
 
     End Sub
@@ -257,7 +263,7 @@ Class PR_ListEntries
     Private Sub ActPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrintReport.Click
         If ValidateEntries() Then
             Try
-                Dim newForm As PR_ReportC1PrintDocument = New PR_ReportC1PrintDocument
+                Using newForm As PR_ReportC1PrintDocument = New PR_ReportC1PrintDocument
                 ' The report form reads these globals and the live grid, so they must be set
                 ' before ShowDialog. The report then shows the currently filtered rows.
                 g_ReportIndex = 5
@@ -268,6 +274,7 @@ Class PR_ListEntries
 
 
                 End If
+                End Using
             Catch ex As Exception
                 MsgBox("Open Document Error. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             End Try
