@@ -253,8 +253,8 @@ Partial Class PR_NTGEntries
             dblGross += Val(Replace(Convert.ToString(C1FlexGrid5(iCtr, 6)), Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, ""))
         Next
 
-        'Setup the highlight style
-        myStyle = C1FlexGrid5.Styles.Highlight
+        'Setup the total row's own style (not the grid's Highlight, which selected cells use)
+        myStyle = C1FlexGrid5.Styles.Add("TotalRow")
         myStyle.Font = New Font(C1FlexGrid5.Font, FontStyle.Bold)
         myStyle.ForeColor = Color.Blue
         myStyle.BackColor = Color.LightGray
