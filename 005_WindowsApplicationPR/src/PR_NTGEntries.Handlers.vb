@@ -92,7 +92,7 @@ Partial Friend Class PR_NTGEntries
         Select Case e.Col
             Case 3, 4, 5
                 dbTemp = 0.0
-                strTemp = C1FlexGrid4.Item(e.Row, e.Col).ToString.Trim & ""
+                strTemp = Convert.ToString(C1FlexGrid4.Item(e.Row, e.Col)).Trim & ""
                 If CheckBox2.Checked Then
                     ' With CheckBox2 checked, digits are read as implied cents, so "1250" becomes
                     ' 12.50. The result never contains a colon, so the colon branch applies only
@@ -158,6 +158,7 @@ Partial Friend Class PR_NTGEntries
             menu.Show(C1FlexGrid3, New Point(e.X, e.Y))
             AddHandler menu.Items(0).Click, AddressOf AddMiscType_Click
             AddHandler menu.Items(1).Click, AddressOf DeleteMiscType_Click
+            AddHandler menu.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf menu.Dispose))
         End If
     End Sub
 
