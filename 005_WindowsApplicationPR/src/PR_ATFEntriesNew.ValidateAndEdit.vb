@@ -250,7 +250,7 @@ Partial Friend Class PR_ATFEntriesNew
             Case 5, 6, 7
 
                 dblTmp = 0
-                strTemp = C1FlexGrid1.Item(e.Row, e.Col).ToString.Trim & ""
+                strTemp = Convert.ToString(C1FlexGrid1.Item(e.Row, e.Col)).Trim & ""
                 If strTemp.Length > 0 Then
                     If strTemp.Contains(":") Then
                         strArr = strTemp.Split(":")
