@@ -73,7 +73,8 @@ Friend Class PR_LocalReport
         '                          Use LINQ
         '//////////////////////////////////////////////////////////////////////////////////////
         If c1DateEdit1.Text.Length > 0 And C1DateEdit2.Text.Length > 0 Then
-            Dim L_BegDate As Date = Date.Parse(c1DateEdit1.Text) : Dim L_EndDate As Date = Date.Parse(C1DateEdit2.Text)
+            Dim L_BegDate As Date : Dim L_EndDate As Date
+            If Not Date.TryParse(c1DateEdit1.Text, L_BegDate) OrElse Not Date.TryParse(C1DateEdit2.Text, L_EndDate) Then Exit Sub
 
             ' Clears the values and keeps only the header row, so every call rebuilds the list
             ' from scratch.
@@ -127,7 +128,7 @@ Friend Class PR_LocalReport
                         Join bonus In L_myDatabase.Main_CheckRegister On
                             appliesto.PostID Equals bonus.Id
                         Where (bonus.CheckDate >= L_BegDate) And (bonus.CheckDate <= L_EndDate) AndAlso _
-                           bonus.CheckType.Equals(2) AndAlso appliesto.StateCode = L_strState
+                           bonus.CheckType.Equals(2) AndAlso (bonus.CheckVoid = 0) AndAlso appliesto.StateCode = L_strState
                         Order By appliesto.LocalID
                         Select appliesto.LocalID, appliesto.PR_LocalityCode.LocalityName, EmployeeID = bonus.IdEmployee Distinct
 
@@ -141,10 +142,11 @@ Friend Class PR_LocalReport
 
 
                             L_Employee_List = (From p In L_LinQ_EMP Where p.Id = L_strEmployeeID).ToList
+                            If L_Employee_List.Count <> 1 Then Continue For
                             ' A grid row is added only when exactly one employee record matches
                             ' the ID.
                             If L_Employee_List.Count = 1 Then
-                                If Not IsNothing(L_Employee_List(0).SpecialEmpType) Then L_bIsSpecialEmp = L_Employee_List(0).SpecialEmpType
+                                If Not IsNothing(L_Employee_List(0).SpecialEmpType) Then L_bIsSpecialEmp = L_Employee_List(0).SpecialEmpType Else L_bIsSpecialEmp = False
                                 ' Totals restart for each employee and locality pair.
                                 L_iBasic = 0 : L_iBasicOther = 0 : L_iadjuestment = 0
                                 ' The SSN is stored encrypted and is decrypted only for display in
@@ -300,9 +302,11 @@ Friend Class PR_LocalReport
                 End If
 
             Catch ex As Exception
+                C1FlexGrid1.Rows.Count = 1
+                MsgBox("There was an error retrieving the local tax information. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             Finally
-                ' Restores the cursor even when an error ends the fill; rows added before the
-                ' error stay in the grid.
+                ' Restores the cursor even when an error ends the fill; after an error the grid
+                ' keeps only its header row.
                 Me.Cursor = Windows.Forms.Cursors.Default
             End Try
         End If
@@ -328,6 +332,7 @@ Friend Class PR_LocalReport
             ' The dialog's result is not acted on.
             If Local_ReportIndex.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            Local_ReportIndex.Dispose()
 
         Catch ex As Exception
             MsgBox("There was an error printing the check. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
