@@ -230,7 +230,9 @@ Partial Class WA_IndustrialInsuranceReport
                 Next
             End If
         Catch ex As Exception
-
+            MsgBox("Error in loading information !" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            myentities.Dispose()
         End Try
 
     End Sub
