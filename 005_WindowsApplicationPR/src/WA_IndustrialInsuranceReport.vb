@@ -41,6 +41,7 @@ Partial Class WA_IndustrialInsuranceReport
             g_strReportParameters = myParams
             If myRpt.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            myRpt.Dispose()
 
 
         Catch ex As Exception
@@ -101,6 +102,7 @@ Partial Class WA_IndustrialInsuranceReport
     Private Sub RetrieveInfomation()
         Dim dtmFrom, dtmTo As Date
         Dim strState, strYears As String
+        If Not IsDate(c1DateEdit1.Text) OrElse Not IsDate(C1DateEdit2.Text) Then Exit Sub
         dtmFrom = Date.Parse(c1DateEdit1.Text)
         dtmTo = Date.Parse(C1DateEdit2.Text)
         dtmTo = CDate("" & dtmTo & "")
