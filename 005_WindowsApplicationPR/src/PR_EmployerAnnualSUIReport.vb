@@ -36,6 +36,7 @@ Friend Class PR_EmployerAnnualSUIReport
             ' The dialog result is not used.
             If frmC1Report.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             End If
+            frmC1Report.Dispose()
 
         Catch ex As Exception
             MsgBox(PRCompany.g_GetString(983848) & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
