@@ -36,6 +36,7 @@ Partial Class PR_EmployerAnnualSWTReport
             g_strReportParameters = strHeader
             If rpt.ShowDialog() = DialogResult.OK Then
             End If
+            rpt.Dispose()
         Catch ex As Exception
             MsgBox("Message: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
