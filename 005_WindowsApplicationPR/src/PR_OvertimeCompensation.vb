@@ -37,6 +37,7 @@ Class PR_OvertimeCompensation
                 g_strReportParameters = g_strMessageText
                 If objReportPrintDocument.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 End If
+                objReportPrintDocument.Dispose()
             Catch ex As Exception
                 MsgBox("Overtime Compensation Information - Error summary: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             End Try
