@@ -67,6 +67,7 @@ Class PR_WorkerCompensation
                 g_strReportParameters = strParameters
 
                 blnReturn = (ReportC1PrintDocument1.ShowDialog() = Windows.Forms.DialogResult.OK)
+                ReportC1PrintDocument1.Dispose()
                 If blnReturn = True Then
 
 
