@@ -30,6 +30,7 @@ Class PR_EmployeeTimeSheet_New
             g_strReportParameters = strReportCriteria
             If rpt.ShowDialog() = Windows.Forms.DialogResult.OK Then
             End If
+            rpt.Dispose()
         Catch ex As Exception
             MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
