@@ -57,6 +57,7 @@ Friend Class PR_ListEmployees
         frm.Text = Me.Text
         frm.fgTemp1 = C1FlexGrid1
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub ActCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActCancel.Click
