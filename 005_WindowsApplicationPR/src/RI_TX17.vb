@@ -147,6 +147,7 @@ Friend Class RI_TX17
         Dim yrate As Single = 0.7F
         Dim rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim format As New StringFormat()
+        Dim imgPrint As System.Drawing.Image = Nothing
 
         Try
             ' Control locations in an auto-scrolling panel move with the scroll offset, so the
@@ -156,7 +157,6 @@ Friend Class RI_TX17
                 Me.SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim imgPrint As System.Drawing.Image = Nothing
             If g_Year = 2021 Then
                 imgPrint = My.Resources.RI_TX17_21
             End If
@@ -292,6 +292,10 @@ Friend Class RI_TX17
             ' This runs on success and after an error, so Print.pdf in the company folder is
             ' removed once StartAndWaitProcess returns or the drawing fails.
             If System.IO.File.Exists(pdfDoc) Then My.Computer.FileSystem.DeleteFile(pdfDoc)
+            If imgPrint IsNot Nothing Then imgPrint.Dispose()
+            format.Dispose()
+            Font_10.Dispose()
+            Font_10_Bold.Dispose()
         End Try
 
     End Sub
