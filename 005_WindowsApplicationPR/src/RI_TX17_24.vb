@@ -181,6 +181,7 @@ Partial Friend Class RI_TX17_24
         Dim printRect As RectangleF = Me.C1PdfDocument1.PageRectangle
         Dim printFormat As StringFormat
         printFormat = New StringFormat
+        Dim ImageBackground As Image = Nothing
         Try
             Dim bounds As Rectangle
             Dim pt As Point
@@ -198,7 +199,6 @@ Partial Friend Class RI_TX17_24
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim ImageBackground As Image = Nothing
             Select Case g_Year
                 Case 2024
                     ImageBackground = My.Resources.RI_TX17_24
@@ -381,6 +381,11 @@ Partial Friend Class RI_TX17_24
             If File.Exists(strFileName) Then
                 My.Computer.FileSystem.DeleteFile(strFileName)
             End If
+            If ImageBackground IsNot Nothing Then ImageBackground.Dispose()
+            printFormat.Dispose()
+            fontPrintName.Dispose()
+            fontPrintCode.Dispose()
+            fontCompanyData.Dispose()
         End Try
     End Sub
 
