@@ -158,10 +158,15 @@ Partial Class RI_TX17_25
             ' fails.
             If System.IO.File.Exists(FullFileName) = True Then My.Computer.FileSystem.DeleteFile(FullFileName)
             C1PdfDocument1.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
 
     End Sub
+
+    ' The fonts, formats and form images the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     Private Sub PrintPage_1()
 
@@ -182,13 +187,13 @@ Partial Class RI_TX17_25
 
         rectf = C1PdfDocument1.PageRectangle
         Dim sf As New Drawing.StringFormat
+        Dim PrintImage As Image = Nothing
 
         Try
 
             ' Print out background picture
             If C1PictureBox1.Bounds.Location.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
-            Dim PrintImage As Image = Nothing
             Select Case CInt(g_Year)
                 Case 2026
                     PrintImage = My.Resources.RI_TX17_26
@@ -304,9 +309,9 @@ Partial Class RI_TX17_25
             Dim intMaxRecorterOfPage1 As Integer = 18
             Dim intMaxSpace As Integer
 
-            ' The last row index drawn on page 1 is at most 11. A grid with one row draws only row
+            ' The last row index drawn on page 1 is at most 10. A grid with one row draws only row
             ' 0.
-            intMaxSpace = IIf(C1FlexGrid1.Rows.Count > 11, 11, C1FlexGrid1.Rows.Count - 1)
+            intMaxSpace = IIf(C1FlexGrid1.Rows.Count > 11, 10, C1FlexGrid1.Rows.Count - 1)
 
             For intRow As Integer = 0 To intMaxSpace
 
@@ -319,8 +324,8 @@ Partial Class RI_TX17_25
                 rectf.X = x + (TextBox22.Location.X * x_Ratio)
                 ' Grid columns 1, 2, 4 and 5 are drawn left-aligned, and column 3 right-aligned
                 ' below. Column 1 is empty for an employee without a number and prints blank; a
-                ' cell of the other columns that is Nothing throws and silently ends the page. The
-                ' document is still saved with whatever was drawn.
+                ' cell of the other columns that is Nothing throws, and the error goes to
+                ' ActPrint_Click, so no document is saved.
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 1) & "", fntNormalText, Brushes.Black, rectf, sf)
                 rectf.X = x + (TextBox26.Location.X * x_Ratio)
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 2).ToString.ToUpper, fntNormalText, Brushes.Black, rectf, sf)
@@ -338,7 +343,8 @@ Partial Class RI_TX17_25
                 intCurrentRow += 1
 
             Next
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {PrintImage, sf, fntNormalText, fntBoldText, fntOther})
         End Try
 
     End Sub
@@ -364,13 +370,14 @@ Partial Class RI_TX17_25
 
         rectf = C1PdfDocument1.PageRectangle
         Dim sf As New Drawing.StringFormat
+        Dim PrintImage As Image = Nothing
 
         Try
 
             ' Print out background picture
             If C1PictureBox1.Bounds.Location.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
-            Dim PrintImage As Image = My.Resources.RI_Add_TX17_25
+            PrintImage = My.Resources.RI_Add_TX17_25
 
             C1PdfDocument1.NewPage()
 
@@ -428,7 +435,7 @@ Partial Class RI_TX17_25
                     C1PdfDocument1.DrawString(FormatNumber(decTotalTaxableWages, 2), fntNormalText, Brushes.Black, rectf, sf)
 
                     C1PdfDocument1.NewPage()
-                    PrintImage = My.Resources.RI_Add_TX17_25
+                    ' The same page image is reused for every continuation page.
                     C1PdfDocument1.DrawImage(PrintImage, C1PdfDocument1.PageRectangle)
 
                     sf.LineAlignment = Drawing.StringAlignment.Center
@@ -488,7 +495,7 @@ Partial Class RI_TX17_25
                 C1PdfDocument1.DrawString(C1FlexGrid1.Item(intRow, 3).ToString, fntNormalText, Brushes.Black, rectf, sf)
 
                 ' The cell is converted to Decimal implicitly. A non-numeric value throws, and the
-                ' empty Catch then ends the continuation pages.
+                ' error goes to ActPrint_Click, so no document is saved.
                 decTotalTaxableWages += C1FlexGrid1.Item(intRow, 3)
 
                 intCurrentRow += 1
@@ -503,7 +510,8 @@ Partial Class RI_TX17_25
             C1PdfDocument1.DrawString(FormatNumber(decTotalTaxableWages, 2), fntNormalText, Brushes.Black, rectf, sf)
 
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {PrintImage, sf, fntNormalText, fntBoldText, fntOther})
         End Try
 
     End Sub
