@@ -164,15 +164,20 @@ Class SC_UCE_120
                 My.Computer.FileSystem.DeleteFile(_PDACopyReportFilePath_)
             End If
             Call C1PdfDocument1.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub
+
+    ' The fonts and the form image the page draws with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 
     ''' <summary>
     ''' Draws the form image and then each value at its on-screen control position, scaled to PDF
     ''' points. Moving a text box in the designer moves where it prints. Any error inside is
-    ''' swallowed, so a partly drawn page can still be saved.
+    ''' passed on to ActPrint_Click, so a partly drawn page is not saved.
     ''' </summary>
     Private Sub PrintPage()
 
@@ -194,6 +199,7 @@ Class SC_UCE_120
         Dim _TextBoxBounds_ As RectangleF = C1PdfDocument1.PageRectangle
         Dim _StringFormat As New StringFormat
         Dim g_Total As Decimal = 0D
+        Dim FormImage As Image = Nothing
         Try
 
             Dim Bounds As Rectangle = C1PictureBox1.Bounds
@@ -207,7 +213,6 @@ Class SC_UCE_120
 
             'Add Image to pdf file
 
-            Dim FormImage As Image = Nothing
             FormImage = My.Resources.SC_UCE_120_101
 
             ' The form image is stretched over the whole page, so all text is drawn on top of it.
@@ -282,8 +287,6 @@ Class SC_UCE_120
                         ' g_Total sums only the rows printed on this page, with the "$" removed.
                         g_Total = g_Total + (Val(C1FlexGrid1.Item(iRow, 3).ToString.Replace("$", "")))
                     End If
-
-                    C1PdfDocument1.DrawString(C1FlexGrid1.Item(iRow, 3).ToString.Replace("$", ""), Text_Font88, Brushes.Black, _TextBoxBounds_, _StringFormat)
 
                     idx = idx + 1
                     If iRow = CType(C1FlexGrid1.Rows.Count - 1, Integer) Then
@@ -399,7 +402,8 @@ Class SC_UCE_120
             _TextBoxBounds_.Y = iPrintY + (TextBox33.Location.Y * fY)
             C1PdfDocument1.DrawString(TextBox33.Text.Replace("$", ""), Text_Font88, Brushes.Black, _TextBoxBounds_, _StringFormat)
 
-        Catch EX As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {FormImage, Text_Font88, Text_Font80, Text_Font112})
         End Try
     End Sub
 
