@@ -66,8 +66,14 @@ Partial Class SC_UCE_120A
                 My.Computer.FileSystem.DeleteFile(_PDFFileOutput)
             End If
             C1PdfDocument1.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
+
+    ' The form image the pages draw with. The document reads it until it is saved, so
+    ' ActPrint_Click disposes it after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
+
     Private Sub PrintPage()
         Dim FontTitle As Font = New System.Drawing.Font("Arial", 11)
         Dim fontSmallInfo = New Font("Arial", 8)
@@ -83,8 +89,8 @@ Partial Class SC_UCE_120A
         Dim StringFormat1 As New StringFormat()
         Dim PageCounter As Integer = 1
         Dim Total As Decimal = 0
+        Dim image1 As Image = Nothing
         Try
-            Dim image1 As Image = Nothing
             image1 = My.Resources.SC_UCE_120A
             'draw background for the whole page
             C1PdfDocument1.DrawImage(image1, C1PdfDocument1.PageRectangle)
@@ -183,7 +189,8 @@ Partial Class SC_UCE_120A
             ItemRectangle.Y = CurrentPageY + TextBox1.Location.Y * StepX
             ItemRectangle.X = CurrentPageX + TextBox1.Location.X * StepY
             C1PdfDocument1.DrawString(FormatNumber(Total, 2).Replace("$", ""), FontTitle, Brushes.Black, ItemRectangle, StringFormat1)
-        Catch ex As Exception
+        Finally
+            m_PrintResources.Add(image1)
         End Try
     End Sub
 #End Region
