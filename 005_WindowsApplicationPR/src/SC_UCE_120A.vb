@@ -70,8 +70,8 @@ Partial Class SC_UCE_120A
         End Try
     End Sub
 
-    ' The form image the pages draw with. The document reads it until it is saved, so
-    ' ActPrint_Click disposes it after that.
+    ' The fonts, format and form image the pages draw with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
     Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     Private Sub PrintPage()
@@ -190,7 +190,7 @@ Partial Class SC_UCE_120A
             ItemRectangle.X = CurrentPageX + TextBox1.Location.X * StepY
             C1PdfDocument1.DrawString(FormatNumber(Total, 2).Replace("$", ""), FontTitle, Brushes.Black, ItemRectangle, StringFormat1)
         Finally
-            m_PrintResources.Add(image1)
+            m_PrintResources.AddRange(New IDisposable() {image1, StringFormat1, FontTitle, fontSmallInfo, fontBigInfo})
         End Try
     End Sub
 #End Region
