@@ -118,9 +118,14 @@ Partial Class SC_WH_1605
             ' done with the file before it returns.
             If IO.File.Exists(FilePath) Then My.Computer.FileSystem.DeleteFile(FilePath)
             Me.C1PdfDocument1.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub
+
+    ' The fonts, format and form image the page draws with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     Private Sub PrintPage()
 
@@ -139,10 +144,9 @@ Partial Class SC_WH_1605
 
         Rect = Me.C1PdfDocument1.PageRectangle
         StrFormat = New StringFormat()
+        Dim ic As Image = Nothing
 
         Try
-
-            Dim ic As Image = Nothing
 
             ' Load the VB image
             ic = My.Resources.SC_WH_1605
@@ -189,18 +193,18 @@ Partial Class SC_WH_1605
             If Me.CheckBox4.Checked Then
                 Rect.Y = page_y + (Me.CheckBox4.Location.Y * hbit_y) - 10
                 Rect.X = page_x + (Me.CheckBox4.Location.X * Hbit_x)
-                ' Each box prints its own number, so quarter 1, which checks CheckBox4, prints 4.
-                C1PdfDocument1.DrawString("4", ff, Brushes.Black, Rect, StrFormat)
+                ' CheckBox4 to CheckBox6 are the quarter 1 to 3 boxes; each is marked with an X.
+                C1PdfDocument1.DrawString("X", ff, Brushes.Black, Rect, StrFormat)
             End If
             If Me.CheckBox5.Checked Then
                 Rect.Y = page_y + (Me.CheckBox5.Location.Y * hbit_y) - 10
                 Rect.X = page_x + (Me.CheckBox5.Location.X * Hbit_x)
-                C1PdfDocument1.DrawString("5", ff, Brushes.Black, Rect, StrFormat)
+                C1PdfDocument1.DrawString("X", ff, Brushes.Black, Rect, StrFormat)
             End If
             If Me.CheckBox6.Checked Then
                 Rect.Y = page_y + (Me.CheckBox6.Location.Y * hbit_y) - 10
                 Rect.X = page_x + (Me.CheckBox6.Location.X * Hbit_x)
-                C1PdfDocument1.DrawString("6", ff, Brushes.Black, Rect, StrFormat)
+                C1PdfDocument1.DrawString("X", ff, Brushes.Black, Rect, StrFormat)
             End If
 
             ''Year
@@ -317,7 +321,8 @@ Partial Class SC_WH_1605
             Rect.X = page_x + (Me.TextBox15.Location.X * Hbit_x)
             If Me.TextBox15.TextLength > 0 Then C1PdfDocument1.DrawString(FormatNumber(Double.Parse(Me.TextBox15.Text), 2).ToString.Replace(",", ""), ff, Brushes.Black, Rect, StrFormat)
 
-        Catch ex As Exception
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {ic, StrFormat, ff, ff2})
         End Try
 
     End Sub
