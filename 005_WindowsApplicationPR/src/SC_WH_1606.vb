@@ -163,8 +163,14 @@ Class SC_WH_1606
                 My.Computer.FileSystem.DeleteFile(filename)
             End If
             C1PdfDocument1.Clear()
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
+
+    ' The fonts, format and form image the page draws with. The document reads them until it is
+    ' saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
+
     Private Sub PrintPage()
         Dim F10 As New Drawing.Font("Verdana", 11)
         Dim F11 As New Drawing.Font("Verdana", 12)
@@ -181,9 +187,9 @@ Class SC_WH_1606
         Dim rectPage As New RectangleF
         Dim sFormatCenter As New StringFormat
         rectPage = C1PdfDocument1.PageRectangle
+        Dim ImageeR As Image = Nothing
 
         Try
-            Dim ImageeR As Image = Nothing
 
             ' The scanned form is stretched over the whole page first, so every value drawn
             ' afterwards lands on top of it.
@@ -284,8 +290,8 @@ Class SC_WH_1606
             If TextBox10.TextLength > 0 Then
                 ' The text is parsed back and reformatted, so a hand-edited amount still prints
                 ' with two decimals. Each amount box must hold a number. A parse failure ends
-                ' PrintPage at that field, and the empty Catch leaves every later field undrawn
-                ' without a message.
+                ' PrintPage at that field, and ActPrint_Click shows the error instead of the
+                ' report.
                 C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox10.Text), 2).ToString.Replace(Chr(36), ""), F10, Brushes.Black, rectPage, sFormatCenter)
             End If
 
@@ -370,8 +376,8 @@ Class SC_WH_1606
                 C1PdfDocument1.DrawString(FormatNumber(Double.Parse(TextBox33.Text), 2).ToString.Replace(Chr(36), ""), F10, Brushes.Black, rectPage, sFormatCenter)
             End If
 
-        Catch ex As Exception
-
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {ImageeR, sFormatCenter, F10, F11})
         End Try
     End Sub
     Private Sub SC_WH_1606_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
