@@ -95,8 +95,8 @@ Class SD_21
 
         ' Tax = taxable wages × rate / 100. For example, 10,000.00 × 3.69 / 100 = 369.00.
         TextBox16.Text = FormatNumber((Decimal.Parse(TextBox15.Text) * mTax) / 100, 2)
-        ' Interest uses the same taxable wages as its base. At 1.50, 10,000.00 gives 150.00.
-        TextBox17.Text = FormatNumber((Decimal.Parse(TextBox15.Text) * InterestonDelinquentTax) / 100, 2)
+        ' Interest uses the tax due as its base. At 2.00, 369.00 gives 7.38.
+        TextBox17.Text = FormatNumber((Decimal.Parse(TextBox16.Text) * InterestonDelinquentTax) / 100, 2)
         TextBox18.Text = "0.00"
         TextBox19.Text = "0.00"
         TextBox20.Text = "0.00"
@@ -104,7 +104,7 @@ Class SD_21
         TextBox22.Text = "0.00"
         TextBox23.Text = "0.00"
         ' Total due is tax plus interest only. The lines set to 0.00 above add nothing, so 369.00
-        ' + 150.00 = 519.00.
+        ' + 7.38 = 376.38.
         TextBox24.Text = FormatNumber(Decimal.Parse(TextBox16.Text) + Decimal.Parse(TextBox17.Text), 2)
 
         'Get All Employee Information
@@ -166,13 +166,15 @@ Class SD_21
 
         Dim numRows As Integer
         Dim i As Integer
+        Dim p_img As Image = Nothing
+        Dim p_img2 As Image = Nothing
 
         Try
             If C1PictureBox1.Bounds.Location.Y < 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
-            Dim p_img As Image = My.Resources.SD_21
+            p_img = My.Resources.SD_21
             ' The scan is stretched over the whole page rectangle. Every position below depends on
             ' that, so changing the image size or page size moves all printed text.
             C1PdfDocument1.DrawImage(p_img, C1PdfDocument1.PageRectangle)
@@ -429,7 +431,7 @@ Class SD_21
                 ' The new page must exist before its background is drawn, or the image would
                 ' overprint page 1.
                 C1PdfDocument1.NewPage()
-                Dim p_img2 As Image = My.Resources.SD_21A
+                p_img2 = My.Resources.SD_21A
                 C1PdfDocument1.DrawImage(p_img2, C1PdfDocument1.PageRectangle)
 
                 sf.LineAlignment = StringAlignment.Center
@@ -669,6 +671,8 @@ Class SD_21
         Catch ex As Exception
             MsgBox(rptErrorPrintReport & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
+            If p_img IsNot Nothing Then p_img.Dispose()
+            If p_img2 IsNot Nothing Then p_img2.Dispose()
             'Delete the temporary PDF file if it exists
             Dim File_Existed = File.Exists(FileNameNow)
             ' Deletion runs after both success and failure, so no report file is left behind
