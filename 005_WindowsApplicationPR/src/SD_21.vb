@@ -673,6 +673,9 @@ Class SD_21
         Finally
             If p_img IsNot Nothing Then p_img.Dispose()
             If p_img2 IsNot Nothing Then p_img2.Dispose()
+            sf.Dispose()
+            Font_Title.Dispose()
+            Font_Body.Dispose()
             'Delete the temporary PDF file if it exists
             Dim File_Existed = File.Exists(FileNameNow)
             ' Deletion runs after both success and failure, so no report file is left behind
