@@ -123,6 +123,7 @@ Friend Class UT_33H
         Dim _Y As Single = 0.71
         Dim RectF As RectangleF = C1PdfDocument1.PageRectangle
         Dim form As New StringFormat
+        Dim img As Image = Nothing
 
         Try
             '-- Reset Location
@@ -134,7 +135,7 @@ Friend Class UT_33H
             End If
 
             '-- Print Background Image
-            Dim img As Image = My.Resources.UT_33H
+            img = My.Resources.UT_33H
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             form.LineAlignment = StringAlignment.Center
@@ -275,6 +276,10 @@ Friend Class UT_33H
             ' This runs after StartAndWaitProcess returns and also after an error, so the PDF
             ' lasts only for this call.
             If System.IO.File.Exists(strFileName2) Then My.Computer.FileSystem.DeleteFile(strFileName2)
+            If img IsNot Nothing Then img.Dispose()
+            form.Dispose()
+            fnt1.Dispose()
+            fnt2.Dispose()
         End Try
     End Sub
 
