@@ -187,8 +187,7 @@ Partial Class IL_941_20
                Me.C1PdfDocument1.DrawString(ConvertPrintingAmount(myTextBoxArray1(i).Text, 1, False), ff, Brushes.Black, bounds, fmt)
             End If
          Next i
-      Catch ex As Exception
-
+      Finally
       End Try
    End Sub
 
@@ -266,8 +265,7 @@ Partial Class IL_941_20
             End If
          Next i
 
-      Catch ex As Exception
-
+      Finally
       End Try
    End Sub
 
