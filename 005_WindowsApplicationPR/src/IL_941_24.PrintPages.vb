@@ -238,8 +238,7 @@ Partial Class IL_941_24
 
             Next
 
-        Catch ex As Exception
-
+        Finally
         End Try
 
 
@@ -329,8 +328,7 @@ Partial Class IL_941_24
                 End If
             Next
 
-        Catch ex As Exception
-
+        Finally
         End Try
 
 
