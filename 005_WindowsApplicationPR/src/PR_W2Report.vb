@@ -144,12 +144,13 @@ Partial Class PR_W2Report
         ' opens the menu.
         If Me.C1FlexGrid1.MouseRow > 0 And e.Button = System.Windows.Forms.MouseButtons.Right Then
             ' The menu and its handler are built on the first right click and reused afterwards.
-            ' The item's click edits the grid's current row, not necessarily the row under the mouse.
+            ' The row under the mouse becomes the current row, so the item edits that row.
             If m_EditMenu Is Nothing Then
                 m_EditMenu = New ContextMenuStrip()
                 m_EditMenu.Items.Add(msg_employee_w2_edit)
                 AddHandler m_EditMenu.Items(0).Click, AddressOf Call_EditW2
             End If
+            Me.C1FlexGrid1.Row = Me.C1FlexGrid1.MouseRow
             m_EditMenu.Show(C1FlexGrid1, New Point(e.X, e.Y))
         End If
 
