@@ -66,6 +66,8 @@ Partial Class PR_W2Report
 
         FontHeader = New Font(FontM, 20, FontStyle.Bold)
 
+        ' Without this, pages of an earlier print would stay in the document.
+        C1PdfDocument1.Clear()
         Dim myReportLocation As RectangleF = C1PdfDocument1.PageRectangle
         Dim myRectangLocation As RectangleF
         FieldNumber = 0
@@ -157,6 +159,13 @@ Partial Class PR_W2Report
             If System.IO.File.Exists(strTexFile) Then
                 My.Computer.FileSystem.DeleteFile(strTexFile)
             End If
+            FontNomal.Dispose()
+            FontTitle12.Dispose()
+            FontTitle.Dispose()
+            FontTitle24.Dispose()
+            FontHeader.Dispose()
+            format.Dispose()
+            image.Dispose()
         End Try
     End Sub
 
