@@ -33,7 +33,7 @@ Inherits C1.Win.C1Ribbon.C1RibbonForm
             ' marks the band's top and the text centre lands about 12.5 lower.
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
             rect = New RectangleF(x, y, 1000, 25)
             lSeqNbr = 0
@@ -360,12 +360,15 @@ Inherits C1.Win.C1Ribbon.C1RibbonForm
                     End If
                 End If
             Next
+            End Using
 
 
         Catch ex As Exception
             ' The exception text is appended directly after the prefix, with no separator.
             MsgBox("Error trying to print W-2 forms" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {state, state2, state4, img})
         End Try
     End Sub
 End Class
