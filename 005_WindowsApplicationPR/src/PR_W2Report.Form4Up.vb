@@ -398,6 +398,8 @@ Partial Friend Class PR_W2Report
             ' Any failure ends the loop for all remaining rows. Only the message is shown, titled
             ' with g_MSGText.
             MsgBox("Error in printing W2. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.Add(image)
         End Try
 
 
