@@ -493,6 +493,8 @@ Partial Class PR_W2Report
             ' Any failure while filling stops the loop, and statements already drawn stay in the
             ' document.
             MsgBox("Print Data Filling Error:" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {img, fontT, fontTb, fontB, fontRB, fontRF})
         End Try
 
     End Sub
