@@ -434,6 +434,13 @@ Public Class PR_W3SSReport
             ' succeeded or threw. Anything that must read the file has to finish before
             ' StartAndWaitProcess returns.
             If File.Exists(strPDFFilePathName) Then My.Computer.FileSystem.DeleteFile(strPDFFilePathName)
+            If img IsNot Nothing Then img.Dispose()
+            normalFont.Dispose()
+            font_7.Dispose()
+            font_8.Dispose()
+            font_8_Bold.Dispose()
+            Font_10.Dispose()
+            bigFont.Dispose()
         End Try
 
     End Sub
