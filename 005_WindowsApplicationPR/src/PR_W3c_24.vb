@@ -80,6 +80,7 @@ Partial Friend Class PR_W3c_24
             If System.IO.File.Exists(l_strTempPDFFileName) Then
                 My.Computer.FileSystem.DeleteFile(l_strTempPDFFileName)
             End If
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
     ''' <summary>
@@ -353,6 +354,7 @@ Partial Friend Class PR_W3c_24
             l_RectF.X = l_intLeftMargin + (TextBox48.Location.X * col_Ratio)
             C1PdfDocument1.DrawString(TextBox48.Text, l_fntCurrent, Brushes.Black, l_RectF, format)
             l_RectF.X = l_intLeftMargin + (TextBox28.Location.X * col_Ratio)
+            C1PdfDocument1.DrawString(TextBox28.Text, l_fntCurrent, Brushes.Black, l_RectF, format)
 
             l_RectF.Y = l_intTopMargin + (TextBox49.Location.Y * row_Ratio)
             l_RectF.X = l_intLeftMargin + (TextBox49.Location.X * col_Ratio)
@@ -388,6 +390,8 @@ Partial Friend Class PR_W3c_24
 
         Catch ex As Exception
             MsgBox(StringTable.GetString(896708) & ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {l_imgAs4, l_fntCurrent, l_fntMedium, l_fntLG, format})
         End Try
 
     End Sub
@@ -449,6 +453,11 @@ Partial Friend Class PR_W3c_24
             If System.IO.File.Exists(l_strTempPDFFileName) Then
                 My.Computer.FileSystem.DeleteFile(l_strTempPDFFileName)
             End If
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
+
+    ' The fonts, format and form image the overlay draws with. The document reads them until it is
+    ' saved, so the print buttons dispose them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 End Class
