@@ -73,6 +73,7 @@ Partial Class PR_W2c
             ' text drawn afterwards lands on top of it. The scale factors above assume this
             ' full-page stretch.
             C1PdfDocument1.DrawImage(oBMP, C1PdfDocument1.PageRectangle)
+            m_PrintResources.Add(oBMP)
 
             'define string Alignment
             oStringFormat.LineAlignment = StringAlignment.Center
