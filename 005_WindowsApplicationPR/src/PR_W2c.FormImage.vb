@@ -473,6 +473,8 @@ Partial Class PR_W2c
             ' Any failure while loading the image or drawing stops the remaining fields. Whatever
             ' was already drawn stays on the page, and the message shows the exception text.
             MsgBox("Can't Print. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {oFont1, oFont2, oStringFormat})
         End Try
     End Sub
 
