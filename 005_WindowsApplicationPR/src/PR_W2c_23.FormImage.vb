@@ -56,6 +56,7 @@ Partial Class PR_W2c_23
             ' The image is drawn first so that every entry drawn afterwards appears on top of it.
             ' It is stretched to the whole page rectangle, which the multipliers rely on.
             Me.C1PdfDocument1.DrawImage(bitMapImage, Me.C1PdfDocument1.PageRectangle)
+            m_PrintResources.Add(bitMapImage)
             ' Centered vertical alignment puts the text in the middle of the 25-unit-high
             ' rectangle. Each computed Y is the top of a band whose text midline sits 12.5 units
             ' lower.
@@ -375,6 +376,8 @@ Partial Class PR_W2c_23
             ' Drawing stops at the first failure and leaves the page partly filled. The message
             ' shows the exception text after a fixed prefix.
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(848704) & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {Font_11, Font_8, drawFormat})
         End Try
     End Sub
 End Class
