@@ -60,6 +60,7 @@ Partial Friend Class PR_W2c_26
             ' The background is stretched over the full page rectangle and drawn before any text,
             ' so the entries print on top of the form.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+            m_PrintResources.Add(img)
 
             ' Centre vertical alignment places each entry in the middle of a 25-unit band starting
             ' at the scaled Y. The 1000-wide rectangle keeps long left-aligned text from being
