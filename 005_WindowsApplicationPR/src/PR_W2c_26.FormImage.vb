@@ -452,6 +452,8 @@ Partial Friend Class PR_W2c_26
             ' exception text. Entries already drawn stay on the page, because nothing is rolled
             ' back.
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(856022) & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {Cur_Font, Cur_Font_Small, sf})
         End Try
     End Sub
 
