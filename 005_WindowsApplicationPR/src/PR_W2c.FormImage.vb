@@ -65,7 +65,7 @@ Partial Class PR_W2c
             ' Scrolling back to the origin here, before any Location is read below, keeps every
             ' field from landing too high on the page. Moving this after the drawing calls would
             ' print scrolled positions.
-            If C1PictureBox1.Bounds.Location.Y < 0 Then
+            If C1PictureBox1.Bounds.Location.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
