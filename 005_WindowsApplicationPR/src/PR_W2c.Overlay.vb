@@ -41,7 +41,7 @@ Partial Class PR_W2c
             ' the top before any Location is read makes the positions match the unscrolled layout.
             ' The test uses the picture box bounds captured before the reset, and only vertical
             ' scrolling is undone.
-            If scrollPos.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
+            If scrollPos.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
 
             stringFormat.LineAlignment = StringAlignment.Center
