@@ -49,7 +49,7 @@ Partial Class PR_W2c_23
             ' a scrolled view shifts every Location.Y negative. Resetting the scroll before any
             ' Location is read keeps every entry at its unscrolled design position. If this runs
             ' after the drawing calls, the text lands in the wrong places.
-            If Me.C1PictureBox1.Bounds.Location.Y < 0 Then
+            If Me.C1PictureBox1.Bounds.Location.Y < 0 OrElse Me.SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                 Me.SplitContainer1.Panel1.AutoScrollPosition = New System.Drawing.Point(0, 0)
             End If
 
