@@ -41,7 +41,7 @@ Partial Friend Class PR_W2c_23
             ' Only the picture box's top edge is checked here. A negative Y means the panel is
             ' scrolled down.
             ctlPos = ctlRect.Location
-            If ctlPos.Y < 0 Then
+            If ctlPos.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                 ' Child Location values shift while the panel is scrolled, and every position
                 ' below is read from Location. Scrolling back to the top makes those reads match
                 ' the unscrolled layout.
