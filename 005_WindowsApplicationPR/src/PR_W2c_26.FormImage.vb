@@ -51,7 +51,7 @@ Partial Friend Class PR_W2c_26
             ' is scrolled down. The scroll is reset to the origin first, so positions are read
             ' from the unscrolled layout. Both axes are reset even though only the vertical one is
             ' tested.
-            If pimg.Y < 0 Then
+            If pimg.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
 
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
