@@ -95,7 +95,7 @@ Class PR_W3c
                 ' Controls inside the auto-scrolling Panel1 report Locations shifted by the scroll
                 ' offset, so the panel is scrolled back to the top first. Only then do the
                 ' Locations match the layout the scale factors below were set for.
-                If .Bounds.Location.Y < 0 Then
+                If .Bounds.Location.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                     SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
                 End If
 
