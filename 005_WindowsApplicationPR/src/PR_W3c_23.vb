@@ -116,7 +116,7 @@ Partial Friend Class PR_W3c_23
 
             ' Child Location values move with the panel's scroll offset. Scrolling back to the top
             ' keeps them matching the unscrolled layout that the factors assume.
-            If symbo.Y < 0 Then
+            If symbo.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
