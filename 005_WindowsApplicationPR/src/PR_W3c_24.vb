@@ -116,7 +116,7 @@ Partial Friend Class PR_W3c_24
             ' and the picture box docked at the top gets a negative Y once the panel is scrolled.
             ' Scrolling back to the origin makes every Location below equal its designer position,
             ' which all print coordinates are computed from.
-            If (pos.Y < 0) Then
+            If (pos.Y < 0) OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New System.Drawing.Point(0, 0)   ' Align the position
             End If
 
