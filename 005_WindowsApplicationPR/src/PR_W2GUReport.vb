@@ -363,7 +363,7 @@ Friend Class PR_W2GUReport
                             rF.X = x + 45
                             C1PdfDocument1.DrawString(ht_company.Item(4), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 125 + ySpacing * rP
-                            C1PdfDocument1.DrawString(ht_company.Item(5) + ht_company.Item(6) + vbCrLf + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
+                            C1PdfDocument1.DrawString(ht_company.Item(5) + " " + ht_company.Item(6) + vbCrLf + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 135 + ySpacing * rP
                             rF.X = x + 345
                             If Not IsNothing(oW2GU.goz_12d_Amount) AndAlso Val(oW2GU.goz_12d_Amount) > 0 Then
@@ -624,7 +624,7 @@ Friend Class PR_W2GUReport
                             rF.X = x + 45
                             C1PdfDocument1.DrawString(ht_company.Item(4), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 125 + ySpacing * rP
-                            C1PdfDocument1.DrawString(ht_company.Item(5) + ht_company.Item(6) + vbCrLf + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
+                            C1PdfDocument1.DrawString(ht_company.Item(5) + " " + ht_company.Item(6) + vbCrLf + ht_company.Item(7), fontData, Brushes.Black, rF, oFormat)
                             rF.Y = y + 135 + ySpacing * rP
                             rF.X = x + 345
                             If Not IsNothing(oW2GU.goz_12d_Amount) AndAlso Val(oW2GU.goz_12d_Amount) > 0 Then
