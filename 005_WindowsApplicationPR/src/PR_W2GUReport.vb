@@ -10,6 +10,9 @@ Friend Class PR_W2GUReport
     Private m_Box_10_AmountOver As Single = 5000
     Private ht_company As New Hashtable
     Private m_EditMenu As ContextMenuStrip = Nothing
+    ' The fonts, formats and form images the print routines draw with. The document reads them
+    ' until it is saved, so ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
     Private x As Integer = 0
     Private y As Integer = 0
 
@@ -231,6 +234,7 @@ Friend Class PR_W2GUReport
             If File.Exists(filename) Then
                 My.Computer.FileSystem.DeleteFile(filename)
             End If
+            DisposePrintResources(m_PrintResources)
 
         End Try
 
@@ -491,6 +495,8 @@ Friend Class PR_W2GUReport
             Next
         Catch ex As Exception
             MsgBox("Printing W2 overlay form error: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {fontData, fontData8, oFormat})
         End Try
 
     End Sub
@@ -757,6 +763,8 @@ Friend Class PR_W2GUReport
             Next
         Catch ex As Exception
             MsgBox("Printing W2 form error: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {fontData, fontData8, fontData12, fontHead, fontBottom, oFormat, oImage})
         End Try
 
     End Sub
