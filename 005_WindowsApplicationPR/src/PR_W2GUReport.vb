@@ -111,7 +111,7 @@ Friend Class PR_W2GUReport
             ' Tax years after 2025 open PR_W2View_26, and earlier years open PR_W2View. Both
             ' receive the hidden Id from column 1 of the current row.
             If g_Year > 2025 Then
-                Dim objForm As New PR_W2View_26
+                Using objForm As New PR_W2View_26
                 'Pass W2form ID
                 objForm.Text = "Update W2 Employee Information"
                 objForm.m_W2FormID = C1FlexGrid1.GetDataDisplay(C1FlexGrid1.Row, 1).ToString
@@ -121,8 +121,9 @@ Friend Class PR_W2GUReport
                 If objForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     RetrieveEmployeesInformation()
                 End If
+                End Using
             Else
-                Dim objForm As New PR_W2View
+                Using objForm As New PR_W2View
                 'Pass W2form ID
                 objForm.Text = "Update W2 Employee Information"
                 objForm.m_W2FormID = C1FlexGrid1.GetDataDisplay(C1FlexGrid1.Row, 1).ToString
@@ -130,6 +131,7 @@ Friend Class PR_W2GUReport
                 If objForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     RetrieveEmployeesInformation()
                 End If
+                End Using
             End If
         Catch ex As Exception
             MsgBox("Edit W2 form error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
@@ -156,19 +158,21 @@ Friend Class PR_W2GUReport
             strResult = C1FlexGrid1.GetDataDisplay(C1FlexGrid1.Row, 1).ToString
             If strResult.Length > 0 Then
                 If g_Year > 2025 Then
-                    Dim obj26 As New PR_W2View_26
+                    Using obj26 As New PR_W2View_26
                     obj26.m_W2FormID = strResult
 
                     If obj26.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                         RetrieveEmployeesInformation()
                     End If
+                    End Using
                 Else
-                    Dim obj As New PR_W2View
+                    Using obj As New PR_W2View
                     obj.m_W2FormID = strResult
 
                     If obj.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                         RetrieveEmployeesInformation()
                     End If
+                    End Using
                 End If
             End If
 
