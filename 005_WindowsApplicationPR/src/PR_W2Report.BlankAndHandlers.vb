@@ -10,11 +10,12 @@ Partial Class PR_W2Report
 
     Private Sub ActPrintReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrintReport.Click
         Try
-            Dim PrintDocument As New PR_ReportC1PrintDocument
+            Using PrintDocument As New PR_ReportC1PrintDocument
             PrintDocument.fgTemp1 = C1FlexGrid1
             g_ReportIndex = 68
             If PrintDocument.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             End If
+            End Using
         Catch ex As Exception
             MsgBox(L000939 & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
@@ -33,10 +34,11 @@ Partial Class PR_W2Report
     End Sub
 
     Private Sub C1Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Button1.Click
-        Dim PrintDocument As New PR_ReportC1Report()
+        Using PrintDocument As New PR_ReportC1Report()
         PrintDocument.m_ReportIndex = 11
         If PrintDocument.ShowDialog() = DialogResult.OK Then
         End If
+        End Using
     End Sub
 
     Private Sub PR_W2Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
