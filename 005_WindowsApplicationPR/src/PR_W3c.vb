@@ -69,9 +69,14 @@ Class PR_W3c
             If IO.File.Exists(myPdfName) = True Then
                 My.Computer.FileSystem.DeleteFile(myPdfName)
             End If
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub
+
+    ' The fonts and format the overlay draws with. The document reads them until it is saved, so
+    ' ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     ''' <summary>
     ''' Every box is drawn at its own form position, scaled to the PDF page, so moving a control in
@@ -379,6 +384,8 @@ Class PR_W3c
             End With
         Catch ex As Exception
             MsgBox("在表格上打印数据发生错误：" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {oFont, oFont2, sf})
         End Try
     End Sub
 
