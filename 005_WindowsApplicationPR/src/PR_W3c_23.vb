@@ -84,8 +84,13 @@ Partial Friend Class PR_W3c_23
             If File.Exists(strFilename) Then
                 My.Computer.FileSystem.DeleteFile(strFilename)
             End If
+            DisposePrintResources(m_PrintResources)
         End Try
     End Sub
+
+    ' The fonts and format the overlay draws with. The document reads them until it is saved, so
+    ' ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
 
     ''' <summary>
@@ -344,6 +349,8 @@ Partial Friend Class PR_W3c_23
             C1PdfDocument1.DrawString(TextBox32.Text, f14N, Brushes.Black, r, sf1)
         Catch ex As Exception
             MsgBox("Print Form: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {f14N, fBold8, sf1})
         End Try
     End Sub
 
