@@ -355,6 +355,8 @@ Partial Friend Class PR_W2Report
             ' Any failure stops the run at the current row. Pages already drawn stay in
             ' C1PdfDocument1.
             MsgBox("W2 Printing Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {font_Normal, font_Big, font_Normal2, t2Image})
         End Try
     End Sub
 End Class
