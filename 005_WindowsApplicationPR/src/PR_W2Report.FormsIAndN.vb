@@ -57,6 +57,8 @@ Partial Class PR_W2Report
         Catch ex As Exception
             ' Any error stops the remaining rows; pages already added stay in the document.
             MsgBox("Print_Empl_IV" & ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
+        Finally
+            m_PrintResources.Add(MyImage)
         End Try
     End Sub
     ''' <summary>
@@ -99,6 +101,8 @@ Partial Class PR_W2Report
             Next
         Catch ex As Exception
             MsgBox("Print_Empl_IV" & ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
+        Finally
+            m_PrintResources.Add(MyImage)
         End Try
     End Sub
 End Class
