@@ -23,9 +23,9 @@ Friend Class Form_1099_SA
                 .Payroll = False
                 .FederalAmount = 0.0
                 .VendorBoxAmount = GetBoxAmount()
-                ' Commas must be stripped first because Val stops at the first character it cannot
-                ' read. "1,234.50" would give 1 without the Replace, and gives 1234.5 with it.
-                .TotalAmount = Val(txtField1.Text.Replace(",", ""))
+                ' ToDecimal reads the box text in the current culture, as Leave formats it and the
+                ' print reads it. "1,234.50" gives 1234.5, and empty text gives 0.
+                .TotalAmount = ToDecimal(txtField1.Text)
                 .CreateDate = Now
             End With
             db.Main_1099.InsertOnSubmit(addnew1099)
@@ -45,11 +45,11 @@ Friend Class Form_1099_SA
         GetBoxAmount = 0.0
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                GetBoxAmount = Val(txtField1.Text.Replace(",", ""))
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "2"
-                GetBoxAmount = Val(txtField2.Text.Replace(",", ""))
+                GetBoxAmount = ToDecimal(txtField2.Text)
             Case "4"
-                GetBoxAmount = Val(txtField4.Text.Replace(",", ""))
+                GetBoxAmount = ToDecimal(txtField4.Text)
         End Select
     End Function
 
@@ -72,7 +72,7 @@ Friend Class Form_1099_SA
                     .Field7 = IIf(CheckBox3.Checked, "   X   ", "")
                     .FederalAmount = 0.0
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text.Replace(",", ""))
+                    .TotalAmount = ToDecimal(txtField1.Text)
                     .ChangedDate = Now
                     db.SubmitChanges()
                 End With
