@@ -49,13 +49,13 @@ Partial Class Form_1099_NEC_26
 
             With oMain_1099
                 .Payroll = False
-                ' Commas are removed before Val because Val stops at the first character it cannot
-                ' read. For example, Val("1,234.50") gives 1, while "1234.50" gives 1234.5.
-                .FederalAmount = Val(Replace(txtField4.Text, ",", ""))
+                ' ToDecimal reads the box text in the current culture, as Leave formats it and the
+                ' print reads it. For example, "1,234.50" gives 1234.5.
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
                 ' The total is box 1a plus txtField3. For example, 1,000.00 and 250.50 give
                 ' 1250.5. An empty box counts as 0.
-                .TotalAmount = Val(Replace(txtField1a.Text, ",", "")) + Val(Replace(txtField3.Text, ",", ""))
+                .TotalAmount = ToDecimal(txtField1a.Text) + ToDecimal(txtField3.Text)
                 .ChangedDate = Now
             End With
             oDB.Main_1099.InsertOnSubmit(oMain_1099)
@@ -80,13 +80,13 @@ Partial Class Form_1099_NEC_26
         GetBoxAmount = 0
         strBoxNumber = cmbBoxNumber.SelectedItem.ToString.ToUpper
         If strBoxNumber = "1" Then
-            GetBoxAmount = Val(Replace(txtField1a.Text, ",", ""))
+            GetBoxAmount = ToDecimal(txtField1a.Text)
         Else
             If strBoxNumber = "2" Then
-                GetBoxAmount = Val(Replace(txtField3.Text, ",", ""))
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Else
                 If strBoxNumber = "3" Then
-                    GetBoxAmount = Val(Replace(txtField4.Text, ",", ""))
+                    GetBoxAmount = ToDecimal(txtField4.Text)
                 End If
             End If
         End If
@@ -135,9 +135,9 @@ Partial Class Form_1099_NEC_26
                     .Field14 = txtField1c_2.Text
                     .Field15 = txtField1d.Text
 
-                    .FederalAmount = Val(Replace(txtField4.Text, ",", ""))
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(Replace(txtField1a.Text, ",", "")) + Val(Replace(txtField3.Text, ",", ""))
+                    .TotalAmount = ToDecimal(txtField1a.Text) + ToDecimal(txtField3.Text)
 
                     .ChangedDate = Now()
                 End With
