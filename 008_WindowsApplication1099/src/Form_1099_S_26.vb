@@ -56,9 +56,9 @@ Partial Friend Class Form_1099_S_26
                 .Payroll = False
                 .FederalAmount = 0.0
                 .VendorBoxAmount = GetBoxAmount()
-                ' Commas must be stripped first because Val stops at the first character it cannot
-                ' read. Val("1,234.50") gives 1, but "1234.50" gives 1234.5.
-                .TotalAmount = CDec(Val(Replace(Me.txtField2a.Text, ",", "")))
+                ' ToDecimal reads the box text in the current culture, as Leave formats it and the
+                ' print reads it. "1,234.50" gives 1234.5.
+                .TotalAmount = ToDecimal(Me.txtField2a.Text)
 
                 .CreateDate = Now()
             End With
@@ -78,7 +78,7 @@ Partial Friend Class Form_1099_S_26
         Dim strName As String = Me.cmbBoxNumber.SelectedItem.ToString.ToUpper
         Select Case strName
             Case "1"
-                GetBoxAmount = CDec(Val(Replace(Me.txtField2a.Text, ",", "")))
+                GetBoxAmount = ToDecimal(Me.txtField2a.Text)
         End Select
     End Function
 
@@ -124,7 +124,7 @@ Partial Friend Class Form_1099_S_26
 
                     .FederalAmount = 0.0
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = CDec(Val(Replace(Me.txtField2a.Text, ",", "")))
+                    .TotalAmount = ToDecimal(Me.txtField2a.Text)
 
                     .ChangedDate = Now()
 
