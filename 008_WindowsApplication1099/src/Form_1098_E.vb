@@ -26,10 +26,10 @@ Friend Class Form_1098_E
             With insertNewRecord
                 .Payroll = False
                 .FederalAmount = 0
-                ' Removes the symbols the Leave handler adds, so "$1,234.5" is read as 1234.5. An
-                ' empty box gives 0.
-                .VendorBoxAmount = Val(txtField1.Text.Replace("$", "").Replace(",", ""))
-                .TotalAmount = Val(txtField1.Text.Replace("$", "").Replace(",", ""))
+                ' Removes the "$" the Leave handler adds and reads the rest in the current culture,
+                ' as Leave formats it, so "$1,234.5" is read as 1234.5. An empty box gives 0.
+                .VendorBoxAmount = ToDecimal(txtField1.Text.Replace("$", ""))
+                .TotalAmount = ToDecimal(txtField1.Text.Replace("$", ""))
                 .CreateDate = Now
             End With
 
@@ -65,8 +65,8 @@ Friend Class Form_1098_E
                 updateNewRecord.Field1 = txtField1.Text
                 updateNewRecord.Field2 = IIf(CheckBox1.Checked = True, "X", "")
                 updateNewRecord.FederalAmount = 0
-                updateNewRecord.VendorBoxAmount = Val(txtField1.Text.Replace("$", "").Replace(",", ""))
-                updateNewRecord.TotalAmount = Val(txtField1.Text.Replace("$", "").Replace(",", ""))
+                updateNewRecord.VendorBoxAmount = ToDecimal(txtField1.Text.Replace("$", ""))
+                updateNewRecord.TotalAmount = ToDecimal(txtField1.Text.Replace("$", ""))
                 updateNewRecord.ChangedDate = Now
                 db.SubmitChanges()
             End If
@@ -188,8 +188,8 @@ Friend Class Form_1098_E
             ' Text that doesn't convert to Decimal throws and the box is cleared. This covers
             ' empty text and more than one dot, such as "1.2.3".
             Dim TextboxValue As Decimal = sender.Text
-            ' Example: 1234.5 becomes "$1,234.5", and 0 becomes "$". Val reads both back after the
-            ' "$" and "," are removed.
+            ' Example: 1234.5 becomes "$1,234.5", and 0 becomes "$". The save reads both back with
+            ' ToDecimal after the "$" is removed.
             sender.Text = Decimal.Round(TextboxValue, 2).ToString("$#,###,###,###.##")
         Catch ex As Exception
             sender.Text = ""
