@@ -436,8 +436,9 @@ Partial Class PR_NTGEntries
 
         Catch ex As Exception
 
-            ' No message is shown here, so the caller cannot tell an exception from an unbalanced
-            ' check.
+            ' An error (such as one from the wage sums) is reported; an unbalanced check returns
+            ' False above without a message.
+            MsgBox("Error creating the check: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             Return False
         End Try
 
