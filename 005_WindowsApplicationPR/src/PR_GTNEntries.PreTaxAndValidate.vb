@@ -27,7 +27,7 @@ Partial Class PR_GTNEntries
                     strDedDescription = CStr(C1FlexGrid2(i, 0))
                     ' Column 0 holds the deduction id as text, and it is converted to Double to
                     ' compare with IdDescription.
-                    Dim objResult As Object = _Db.PR_PreTaxDeduction.Where(Function(o) o.IdDescription = CDbl(strDedDescription)).First
+                    Dim objResult As Object = _Db.PR_PreTaxDeduction.Where(Function(o) o.IdDescription = CDbl(strDedDescription)).FirstOrDefault
                     If objResult IsNot Nothing Then
                         With objResult
                             ' The looked-up description and federal flag are written back into
@@ -115,7 +115,7 @@ Partial Class PR_GTNEntries
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
