@@ -65,6 +65,7 @@ Partial Class PR_DirectDepositACHFile
             ' Show the report
             If rptPrintDocument.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             End If
+            rptPrintDocument.Dispose()
         Catch ex As Exception
             MsgBox("Error displaying report." + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
