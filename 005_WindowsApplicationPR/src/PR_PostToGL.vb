@@ -354,12 +354,13 @@ Friend Class PR_PostToGL
     Private Sub PrintReport(ByVal strID As String)
         Dim mstrDetail As String = String.Empty
         Try
-            Dim aTaxAccReport As New PR_ReportC1PrintDocument
-            g_ReportIndex = 69 ' reportID=69 is for PR_ReportsPostToGL.
-            mstrDetail = strID & " and 1=1 " 'default value
-            g_strReportParameters = mstrDetail
-            If aTaxAccReport.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            End If
+            Using aTaxAccReport As New PR_ReportC1PrintDocument
+                g_ReportIndex = 69 ' reportID=69 is for PR_ReportsPostToGL.
+                mstrDetail = strID & " and 1=1 " 'default value
+                g_strReportParameters = mstrDetail
+                If aTaxAccReport.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                End If
+            End Using
         Catch ex As Exception
             MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
