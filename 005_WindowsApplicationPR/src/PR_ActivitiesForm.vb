@@ -149,6 +149,7 @@ Partial Class PR_ActivitiesForm
 
 
             End If
+            MyReportDesign.Dispose()
         Else
             Dim F As New PR_ReportC1PrintDocument
 
@@ -172,6 +173,7 @@ Partial Class PR_ActivitiesForm
             If F.ShowDialog = DialogResult.OK Then
 
             End If
+            F.Dispose()
         End If
     End Sub
 
