@@ -95,6 +95,7 @@ Friend Class PR_EFTPS
                 If ActiveForm.ShowDialog() = DialogResult.OK Then
                 Else
                 End If
+                ActiveForm.Dispose()
 
             Catch ex As Exception
                 MsgBox(My.Resources.Process_Fail + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
