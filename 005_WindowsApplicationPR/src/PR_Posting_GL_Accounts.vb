@@ -306,6 +306,7 @@ Friend Class PR_Posting_GL_Accounts
                 If PrintForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 End If
+                PrintForm.Dispose()
             Catch ex As Exception
                 MsgBox("An error occured while displaying the report. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             End Try
