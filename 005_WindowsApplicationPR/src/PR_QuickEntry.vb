@@ -205,12 +205,13 @@ Class PR_QuickEntry
     End Sub
 
     Private Sub PrintReport_Line_Click()
-        Dim frm As New PR_ReportC1PrintDocument
-        g_ReportIndex = 98
-        frm.fgTemp1 = Me.C1FlexGrid1
-        g_strReportParameters = DateTimePicker1.Value
-        If frm.ShowDialog() = DialogResult.OK Then
-        End If
+        Using frm As New PR_ReportC1PrintDocument
+            g_ReportIndex = 98
+            frm.fgTemp1 = Me.C1FlexGrid1
+            g_strReportParameters = DateTimePicker1.Value
+            If frm.ShowDialog() = DialogResult.OK Then
+            End If
+        End Using
     End Sub
 
 End Class
