@@ -417,7 +417,7 @@ Partial Class PR_PrintChecks
         Me.C1PdfDocument1.Security.AllowCopyContent = False
         Me.C1PdfDocument1.Security.AllowEditAnnotations = False
         Me.C1PdfDocument1.Security.AllowEditContent = False
-        Me.C1PdfDocument1.Security.OwnerPassword = "1"
+        Me.C1PdfDocument1.Security.OwnerPassword = System.Guid.NewGuid().ToString("N")
         Me.C1PdfDocument1.Security.UserPassword = "0"
         Me.C1PdfDocument1.UseFileCaching = False
         '
