@@ -164,6 +164,7 @@ Partial Class PR_UnPostingFromGL
             If myDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             End If
+            myDialog.Dispose()
 
         Catch ex As Exception
             MsgBox("Unable to View Printing Report!" & Chr(10) & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
