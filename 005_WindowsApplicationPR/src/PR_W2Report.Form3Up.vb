@@ -368,7 +368,7 @@ Inherits C1.Win.C1Ribbon.C1RibbonForm
             MsgBox("Error trying to print W-2 forms" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
 
         Finally
-            m_PrintResources.AddRange(New IDisposable() {state, state2, state4, img})
+            m_PrintResources.AddRange(New IDisposable() {state, state2, state4, img, fmt})
         End Try
     End Sub
 End Class
