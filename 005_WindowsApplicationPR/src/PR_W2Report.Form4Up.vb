@@ -399,7 +399,7 @@ Partial Friend Class PR_W2Report
             ' with g_MSGText.
             MsgBox("Error in printing W2. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
-            m_PrintResources.AddRange(New IDisposable() {image, font, font2, font3})
+            m_PrintResources.AddRange(New IDisposable() {image, font, font2, font3, sf})
         End Try
 
 
