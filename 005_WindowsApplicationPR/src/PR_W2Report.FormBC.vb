@@ -356,7 +356,7 @@ Partial Friend Class PR_W2Report
             ' C1PdfDocument1.
             MsgBox("W2 Printing Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
-            m_PrintResources.AddRange(New IDisposable() {font_Normal, font_Big, font_Normal2, t2Image})
+            m_PrintResources.AddRange(New IDisposable() {font_Normal, font_Big, font_Normal2, t2Image, strFormat})
         End Try
     End Sub
 End Class
