@@ -494,7 +494,7 @@ Partial Class PR_W2Report
             ' document.
             MsgBox("Print Data Filling Error:" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         Finally
-            m_PrintResources.AddRange(New IDisposable() {img, fontT, fontTb, fontB, fontRB, fontRF})
+            m_PrintResources.AddRange(New IDisposable() {img, fontT, fontTb, fontB, fontRB, fontRF, StringFormat1})
         End Try
 
     End Sub
