@@ -58,7 +58,7 @@ Partial Class PR_W2Report
             ' Any error stops the remaining rows; pages already added stay in the document.
             MsgBox("Print_Empl_IV" & ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
         Finally
-            m_PrintResources.Add(MyImage)
+            m_PrintResources.AddRange(New IDisposable() {MyImage, sf})
         End Try
     End Sub
     ''' <summary>
@@ -102,7 +102,7 @@ Partial Class PR_W2Report
         Catch ex As Exception
             MsgBox("Print_Empl_IV" & ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
         Finally
-            m_PrintResources.Add(MyImage)
+            m_PrintResources.AddRange(New IDisposable() {MyImage, sf})
         End Try
     End Sub
 End Class
