@@ -419,7 +419,7 @@ NextRow:
             MsgBox("Paper Size Error !" + ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
         Finally
             If db IsNot Nothing Then db.Dispose()
-            m_PrintResources.AddRange(New IDisposable() {cf, cf1})
+            m_PrintResources.AddRange(New IDisposable() {cf, cf1, textFormat})
         End Try
 
     End Sub
