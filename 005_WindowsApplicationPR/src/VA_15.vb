@@ -142,6 +142,7 @@ Friend Class VA_15
         Finally
             ' Finally also removes a file left by a failed draw or viewer.
             imgReport.Dispose()
+            fontContent.Dispose()
             If File.Exists(strReportPath) Then
                 My.Computer.FileSystem.DeleteFile(strReportPath)
             End If
