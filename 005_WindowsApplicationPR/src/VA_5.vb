@@ -214,6 +214,7 @@ Friend Class VA_5
             ' The temporary file is deleted even when saving or viewing fails.
             If File.Exists(filename) Then My.Computer.FileSystem.DeleteFile(filename)
             If imLoadImage IsNot Nothing Then imLoadImage.Dispose()
+            fnt.Dispose()
         End Try
     End Sub
 End Class
