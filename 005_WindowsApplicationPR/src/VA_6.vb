@@ -351,6 +351,7 @@ Friend Class VA_6
                 My.Computer.FileSystem.DeleteFile(FileSource)
             End If
             LoadImage.Dispose()
+            font.Dispose()
         End Try
     End Sub
 
