@@ -183,7 +183,7 @@ Partial Class PR_NTGEntries
                     iRow = C1FlexGrid5.Rows.Count - 1
                     C1FlexGrid5(iRow, 0) = C1FlexGrid2(iCtr, 0)
 
-                    Select Case C1FlexGrid2(iCtr, 4)
+                    Select Case C1FlexGrid2(iCtr, 2)
                         Case 0  'pretax
                             C1FlexGrid5(iRow, 3) = C1FlexGrid2(iCtr, 1)
                         Case 1  'bench
@@ -250,11 +250,11 @@ Partial Class PR_NTGEntries
         For iCtr = 0 To C1FlexGrid5.Rows.Count - 1
             'calculate the total
             dblTotal += Val(C1FlexGrid5(iCtr, 3))
-            dblGross += Val(C1FlexGrid5(iCtr, 6))
+            dblGross += Val(Replace(Convert.ToString(C1FlexGrid5(iCtr, 6)), Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, ""))
         Next
 
-        'Setup the highlight style
-        myStyle = C1FlexGrid5.Styles.Highlight
+        'Setup the total row's own style (not the grid's Highlight, which selected cells use)
+        myStyle = C1FlexGrid5.Styles.Add("TotalRow")
         myStyle.Font = New Font(C1FlexGrid5.Font, FontStyle.Bold)
         myStyle.ForeColor = Color.Blue
         myStyle.BackColor = Color.LightGray

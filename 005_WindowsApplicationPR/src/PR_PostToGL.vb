@@ -177,8 +177,9 @@ Friend Class PR_PostToGL
                 RetrieveTaxDepositsInformation(Me.C1FlexGrid1, datDate1, datDate2)
             End If
         Catch ex As Exception
-            ' Errors are dropped here; the grid keeps whatever rows were filled before the
-            ' failure.
+            ' Rows filled before the failure are removed so a partial set cannot be posted.
+            Me.C1FlexGrid1.Rows.Count = 1 'clear all data row
+            MsgBox("Unable to retrieve payroll information. Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
             Exit Sub
         Finally
             Me.C1FlexGrid1.Subtotal(AggregateEnum.Clear)
@@ -353,12 +354,13 @@ Friend Class PR_PostToGL
     Private Sub PrintReport(ByVal strID As String)
         Dim mstrDetail As String = String.Empty
         Try
-            Dim aTaxAccReport As New PR_ReportC1PrintDocument
-            g_ReportIndex = 69 ' reportID=69 is for PR_ReportsPostToGL.
-            mstrDetail = strID & " and 1=1 " 'default value
-            g_strReportParameters = mstrDetail
-            If aTaxAccReport.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            End If
+            Using aTaxAccReport As New PR_ReportC1PrintDocument
+                g_ReportIndex = 69 ' reportID=69 is for PR_ReportsPostToGL.
+                mstrDetail = strID & " and 1=1 " 'default value
+                g_strReportParameters = mstrDetail
+                If aTaxAccReport.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                End If
+            End Using
         Catch ex As Exception
             MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try

@@ -102,7 +102,7 @@ Class PR_QuickEntry
                 Dim strRate As String
                 strRate = Me.C1FlexGrid1.Item(e.Row, e.Col).ToString.Trim & ""
                 ' For example, "12.5" becomes "12.50".
-                Me.C1FlexGrid1.Item(e.Row, e.Col) = FormatNumber(strRate, 2)
+                Me.C1FlexGrid1.Item(e.Row, e.Col) = If(IsNumeric(strRate), FormatNumber(strRate, 2), "")
 
             Case 6, 7, 8, 9, 10, 11 ' hours
                 Dim strHoursTemp As String
@@ -200,16 +200,18 @@ Class PR_QuickEntry
             CMenu.Show(Me.C1FlexGrid1, New Point(e.X, e.Y))
             ' Show returns at once, so attaching the handler after it still catches the click.
             AddHandler CMenu.Items(0).Click, AddressOf PrintReport_Line_Click
+            AddHandler CMenu.Closed, Sub(s, ev) Me.BeginInvoke(New MethodInvoker(AddressOf CMenu.Dispose))
         End If
     End Sub
 
     Private Sub PrintReport_Line_Click()
-        Dim frm As New PR_ReportC1PrintDocument
-        g_ReportIndex = 98
-        frm.fgTemp1 = Me.C1FlexGrid1
-        g_strReportParameters = DateTimePicker1.Value
-        If frm.ShowDialog() = DialogResult.OK Then
-        End If
+        Using frm As New PR_ReportC1PrintDocument
+            g_ReportIndex = 98
+            frm.fgTemp1 = Me.C1FlexGrid1
+            g_strReportParameters = DateTimePicker1.Value
+            If frm.ShowDialog() = DialogResult.OK Then
+            End If
+        End Using
     End Sub
 
 End Class

@@ -65,7 +65,7 @@ Partial Class PR_W2c
             ' Scrolling back to the origin here, before any Location is read below, keeps every
             ' field from landing too high on the page. Moving this after the drawing calls would
             ' print scrolled positions.
-            If C1PictureBox1.Bounds.Location.Y < 0 Then
+            If C1PictureBox1.Bounds.Location.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
             End If
 
@@ -73,6 +73,7 @@ Partial Class PR_W2c
             ' text drawn afterwards lands on top of it. The scale factors above assume this
             ' full-page stretch.
             C1PdfDocument1.DrawImage(oBMP, C1PdfDocument1.PageRectangle)
+            m_PrintResources.Add(oBMP)
 
             'define string Alignment
             oStringFormat.LineAlignment = StringAlignment.Center
@@ -472,6 +473,8 @@ Partial Class PR_W2c
             ' Any failure while loading the image or drawing stops the remaining fields. Whatever
             ' was already drawn stays on the page, and the message shows the exception text.
             MsgBox("Can't Print. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {oFont1, oFont2, oStringFormat})
         End Try
     End Sub
 

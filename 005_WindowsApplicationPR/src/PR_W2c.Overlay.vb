@@ -41,7 +41,7 @@ Partial Class PR_W2c
             ' the top before any Location is read makes the positions match the unscrolled layout.
             ' The test uses the picture box bounds captured before the reset, and only vertical
             ' scrolling is undone.
-            If scrollPos.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
+            If scrollPos.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
 
             stringFormat.LineAlignment = StringAlignment.Center
@@ -438,6 +438,8 @@ Partial Class PR_W2c
             ' Any exception stops the drawing. Fields already drawn stay on the page and the
             ' remaining ones are left blank. The message shows only the exception text.
             MsgBox("Error Printing: " & ext.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {scaleMoney, scaleSmall, stringFormat})
         End Try
 
 

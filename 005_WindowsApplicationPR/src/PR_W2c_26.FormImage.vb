@@ -51,7 +51,7 @@ Partial Friend Class PR_W2c_26
             ' is scrolled down. The scroll is reset to the origin first, so positions are read
             ' from the unscrolled layout. Both axes are reset even though only the vertical one is
             ' tested.
-            If pimg.Y < 0 Then
+            If pimg.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
 
                 SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
@@ -60,6 +60,7 @@ Partial Friend Class PR_W2c_26
             ' The background is stretched over the full page rectangle and drawn before any text,
             ' so the entries print on top of the form.
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+            m_PrintResources.Add(img)
 
             ' Centre vertical alignment places each entry in the middle of a 25-unit band starting
             ' at the scaled Y. The 1000-wide rectangle keeps long left-aligned text from being
@@ -451,6 +452,8 @@ Partial Friend Class PR_W2c_26
             ' exception text. Entries already drawn stay on the page, because nothing is rolled
             ' back.
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(856022) & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {Cur_Font, Cur_Font_Small, sf})
         End Try
     End Sub
 

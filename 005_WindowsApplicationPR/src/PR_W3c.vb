@@ -69,9 +69,14 @@ Class PR_W3c
             If IO.File.Exists(myPdfName) = True Then
                 My.Computer.FileSystem.DeleteFile(myPdfName)
             End If
+            DisposePrintResources(m_PrintResources)
         End Try
 
     End Sub
+
+    ' The fonts and format the overlay draws with. The document reads them until it is saved, so
+    ' ActPrint_Click disposes them after that.
+    Private ReadOnly m_PrintResources As New List(Of IDisposable)
 
     ''' <summary>
     ''' Every box is drawn at its own form position, scaled to the PDF page, so moving a control in
@@ -95,7 +100,7 @@ Class PR_W3c
                 ' Controls inside the auto-scrolling Panel1 report Locations shifted by the scroll
                 ' offset, so the panel is scrolled back to the top first. Only then do the
                 ' Locations match the layout the scale factors below were set for.
-                If .Bounds.Location.Y < 0 Then
+                If .Bounds.Location.Y < 0 OrElse SplitContainer1.Panel1.AutoScrollPosition.X <> 0 Then
                     SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
                 End If
 
@@ -348,6 +353,7 @@ Class PR_W3c
                 C1PdfDocument1.DrawString(TextBox48.Text, oFont, Brushes.Black, oRect, sf)
 
                 oRect.X = Increase_Space + TextBox28.Location.X * DisplacementX
+                C1PdfDocument1.DrawString(TextBox28.Text, oFont, Brushes.Black, oRect, sf)
 
                 oRect.Y = Increase_Vertical + TextBox49.Location.Y * DisplacementY
                 oRect.X = Increase_Space + TextBox49.Location.X * DisplacementX
@@ -378,6 +384,8 @@ Class PR_W3c
             End With
         Catch ex As Exception
             MsgBox("在表格上打印数据发生错误：" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            m_PrintResources.AddRange(New IDisposable() {oFont, oFont2, sf})
         End Try
     End Sub
 

@@ -673,6 +673,8 @@ Friend Class Form_1096_26
 
         Catch ex As Exception
             MsgBox("An error occurred printing the 1096 form: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            fontSmall.Dispose()
         End Try
 
     End Sub
@@ -893,8 +895,9 @@ Friend Class Form_1096_26
                                          rect,
                                          sf)
 
-            ' The Case labels must match the combo item text exactly. If nothing matches, rect
-            ' keeps TextBox7's position and the "x" prints there.
+            ' The Case labels must match the combo item text exactly. If nothing matches, no
+            ' "x" is printed.
+            Dim blnTypeListed As Boolean = True
             Select Case cmb1099Form.SelectedItem.ToString
                 Case "1099MISC"
                     ' Subtracting 5 after scaling moves the "x" up to sit inside the printed box.
@@ -948,9 +951,11 @@ Friend Class Form_1096_26
                 Case "5498"
                     rect.Y = intTop + (CDec(RadioButton15.Location.Y) * DefaultY) - 5
                     rect.X = intLeft + (CDec(RadioButton15.Location.X) * DefaultX)
+                Case Else
+                    blnTypeListed = False
             End Select
 
-            C1PdfDocument1.DrawString("x",
+            If blnTypeListed Then C1PdfDocument1.DrawString("x",
                                          fontSmall,
                                          Brushes.Black,
                                          rect,
@@ -987,7 +992,10 @@ Friend Class Form_1096_26
             If File.Exists(strPdfName) Then
                 My.Computer.FileSystem.DeleteFile(strPdfName)
             End If
-            C1PdfDocument1.Dispose()
+            If imgPic IsNot Nothing Then imgPic.Dispose()
+            C1PdfDocument1.Clear()
+            fontSmall.Dispose()
+            fontBig.Dispose()
         End Try
 
     End Sub
