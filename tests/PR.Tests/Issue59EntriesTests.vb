@@ -1,9 +1,6 @@
-Imports System.Windows.Forms
-Imports WindowsApplication_PR
-
 ''' <summary>
-''' The payroll entry screens of issue #59: typing into the gross-to-net pay grid, the deduction
-''' lines a gross-to-net check saves, and the net-to-gross screen's total of the taxes.
+''' The payroll entry screens of issue #59: typing into the gross-to-net pay grid and the net-to-gross
+''' screen's total of the taxes.
 ''' </summary>
 <Collection("PR")>
 Public Class Issue59EntriesTests
@@ -39,48 +36,6 @@ Public Class Issue59EntriesTests
 
         Assert.Equal(1000D, CDec(amount))
         Assert.Equal("40.00", Convert.ToString(cents))
-    End Sub
-
-    ''' <summary>
-    ''' A gross-to-net check of regular pay, a cash tip line and two miscellaneous deductions saves
-    ''' the tip line and both deductions.
-    ''' </summary>
-    <Fact>
-    Public Sub GrossToNet_TipLineAndTwoMiscDeductions_AreAllSaved()
-        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
-        Using db = co.Context()
-            db.PR_EmployeePayDefault.InsertOnSubmit(New PR_EmployeePayDefault With {.EmpID = id, .PayID = PR_PayTypeDefault._Tips_Cash, .PayMethod = "0", .Rate = 50D,
-                                                                                     .RegHours = 0, .OTHours = 0, .DTHours = 0, .DeptID = 1, .CreateDate = Now})
-            db.SubmitChanges()
-        End Using
-        Company.Answering(Sub(f)
-                              If Company.AnswerYes(f) Then Return
-                              If TypeOf f Is PR_GTNEntries AndAlso f.Tag Is Nothing Then
-                                  f.Tag = "typed"
-                                  Dim gtn = DirectCast(f, PR_GTNEntries)
-                                  gtn.C1DateEdit1.Value = New Date(2026, 12, 11)
-                                  gtn.C1DateEdit2.Value = New Date(2026, 12, 5)
-                                  gtn.C1DateEdit3.Value = New Date(2026, 12, 11)
-                                  gtn.C1FlexGrid6(0, 1) = id
-                                  gtn.ComboBox4.SelectedIndex = 0
-                                  For Each misc In {New Object() {40L, 10D}, New Object() {41L, 15D}}
-                                      gtn.C1FlexGrid3.Rows.Add()
-                                      gtn.C1FlexGrid3(gtn.C1FlexGrid3.Rows.Count - 1, 0) = misc(0)
-                                      gtn.C1FlexGrid3(gtn.C1FlexGrid3.Rows.Count - 1, 1) = misc(1)
-                                  Next
-                                  Company.Later(f, gtn.ActOk)
-                              ElseIf TypeOf f Is PR_GTNEntries AndAlso co.Checks.Any Then
-                                  f.Close()
-                              End If
-                          End Sub, Sub() co.Press("ActGTN"))
-
-        Using db = co.Context()
-            Dim check = db.Main_CheckRegister.Single
-            Dim lines = db.PR_DeductionInformation.Where(Function(d) d.PostID = check.Id).ToList
-            Assert.Equal(50D, lines.Single(Function(d) d.IdDescription = PR_PayTypeDefault._Tips_Cash).Amount.Value)
-            Assert.Equal(10D, lines.Single(Function(d) d.IdDescription = 40).Amount.Value)
-            Assert.Equal(15D, lines.Single(Function(d) d.IdDescription = 41).Amount.Value)
-        End Using
     End Sub
 
     ''' <summary>

@@ -15,9 +15,8 @@ Public Class JobsEntryTests
         co.Dispose()
     End Sub
 
-    <Fact>
-    Public Sub GrossToNet_SavesTheCheckWithItsPayAndTheComputedTaxes()
-        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+    ''' <summary>Saves a gross-to-net check of the employee for the week to 12/11/2026; typeMore types more lines.</summary>
+    Private Sub PayGrossToNet(ByVal id As Long, Optional ByVal typeMore As Action(Of PR_GTNEntries) = Nothing)
         Company.Answering(Sub(f)
                               If Company.AnswerYes(f) Then Return
                               If TypeOf f Is PR_GTNEntries AndAlso f.Tag Is Nothing Then
@@ -28,11 +27,18 @@ Public Class JobsEntryTests
                                   gtn.C1DateEdit3.Value = New Date(2026, 12, 11)
                                   gtn.C1FlexGrid6(0, 1) = id
                                   gtn.ComboBox4.SelectedIndex = 0
+                                  If typeMore IsNot Nothing Then typeMore(gtn)
                                   Company.Later(f, gtn.ActOk)
                               ElseIf TypeOf f Is PR_GTNEntries AndAlso co.Checks.Any Then
                                   f.Close()
                               End If
                           End Sub, Sub() co.Press("ActGTN"))
+    End Sub
+
+    <Fact>
+    Public Sub GrossToNet_SavesTheCheckWithItsPayAndTheComputedTaxes()
+        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+        PayGrossToNet(id)
 
         Using db = co.Context()
             Dim check = db.Main_CheckRegister.Single
@@ -52,6 +58,35 @@ Public Class JobsEntryTests
             Assert.Equal(30.7D, taxes(PR_DeductionDefault._StateWT))
             Assert.Equal("PA", db.PR_DeductionInformation.Single(Function(d) d.IdDescription = PR_DeductionDefault._StateWT).StateCode)
             Assert.Equal(1001, db.Main_CheckingAccounts.Single.LastCheckNumber.Value)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A gross-to-net check of regular pay, a cash tip line and two miscellaneous deductions saves
+    ''' the tip line and both deductions.
+    ''' </summary>
+    <Fact>
+    Public Sub GrossToNet_TipLineAndTwoMiscDeductions_AreAllSaved()
+        Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+        Using db = co.Context()
+            db.PR_EmployeePayDefault.InsertOnSubmit(New PR_EmployeePayDefault With {.EmpID = id, .PayID = PR_PayTypeDefault._Tips_Cash, .PayMethod = "0", .Rate = 50D,
+                                                                                     .RegHours = 0, .OTHours = 0, .DTHours = 0, .DeptID = 1, .CreateDate = Now})
+            db.SubmitChanges()
+        End Using
+        PayGrossToNet(id, Sub(gtn)
+                              For Each misc In {New Object() {40L, 10D}, New Object() {41L, 15D}}
+                                  gtn.C1FlexGrid3.Rows.Add()
+                                  gtn.C1FlexGrid3(gtn.C1FlexGrid3.Rows.Count - 1, 0) = misc(0)
+                                  gtn.C1FlexGrid3(gtn.C1FlexGrid3.Rows.Count - 1, 1) = misc(1)
+                              Next
+                          End Sub)
+
+        Using db = co.Context()
+            Dim check = db.Main_CheckRegister.Single
+            Dim lines = db.PR_DeductionInformation.Where(Function(d) d.PostID = check.Id).ToList
+            Assert.Equal(50D, lines.Single(Function(d) d.IdDescription = PR_PayTypeDefault._Tips_Cash).Amount.Value)
+            Assert.Equal(10D, lines.Single(Function(d) d.IdDescription = 40).Amount.Value)
+            Assert.Equal(15D, lines.Single(Function(d) d.IdDescription = 41).Amount.Value)
         End Using
     End Sub
 
