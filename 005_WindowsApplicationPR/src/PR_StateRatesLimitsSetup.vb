@@ -765,11 +765,7 @@ For 2002 purposes the affected rates consisted of the former 1.0% and lower, 1.7
 
         ' Existing rates are replaced, not edited in place. AddNewRates marks every saved row for
         ' this state and year for deletion and submits that together with the new rows.
-        If NewStateRates = True Then
-            AddNewRates()
-        Else
-            AddNewRates()
-        End If
+        AddNewRates()
 
         ' Extra steps for OR and NJ only, run after the IDs and rates are saved.
         Select Case g_strState
@@ -819,14 +815,7 @@ For 2002 purposes the affected rates consisted of the former 1.0% and lower, 1.7
         Try
             ' All rows go in one SubmitChanges, which LINQ to SQL runs in a single transaction, so
             ' the batch is stored whole or not at all.
-            If NewStateRates = False Then
-                Dim state As String = g_strState
-                Dim year As Integer = g_Year
-                Dim OldRates = From PR_StateTaxes In db.PR_StateTaxes Where (PR_StateTaxes.State = state) And (PR_StateTaxes.Year = year) Select PR_StateTaxes
-                For Each del In OldRates
-                    db.PR_StateTaxes.DeleteOnSubmit(del)
-                Next
-            End If
+            If NewStateRates = False Then DeleteStateRates(db)
             db.SubmitChanges()
 
         Catch ex As Exception
@@ -894,7 +883,7 @@ For 2002 purposes the affected rates consisted of the former 1.0% and lower, 1.7
     '----------------------------------------------------
     'Delete Rates
     '-----------------------------------------------------
-    Private Sub DeleteStateRates()
+    Private Sub DeleteStateRates(ByVal db As MyDatabaseContext)
 
         Dim state As String = g_strState
         Dim year As Integer = g_Year
@@ -902,21 +891,13 @@ For 2002 purposes the affected rates consisted of the former 1.0% and lower, 1.7
 
         ' Removes every saved rate for this state and g_Year, whatever its PosID. That way rows
         ' from an older, longer table do not stay behind.
-        Dim db As New MyDatabaseContext(g_strConnectionString)
         Dim DeleteRates = From PR_StateTaxes In db.PR_StateTaxes Where (PR_StateTaxes.State = state) And (PR_StateTaxes.Year = year) Select PR_StateTaxes
 
-        ' Each row is only marked for deletion here; nothing is removed until SubmitChanges below.
+        ' Each row is only marked for deletion here; nothing is removed until the caller's
+        ' SubmitChanges, which also inserts the new rows.
         For Each del In DeleteRates
             db.PR_StateTaxes.DeleteOnSubmit(del)
         Next
-
-        'Submit changes
-        Try
-            db.SubmitChanges()
-
-        Catch ex As Exception
-            MsgBox(My.Resources.PR_StateRatesLimitsSetup_Rates_SQLMessage + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
-        End Try
     End Sub
 
 End Class
