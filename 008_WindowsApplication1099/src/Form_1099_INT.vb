@@ -191,9 +191,9 @@ Friend Class Form_1099_INT
             db.ObjectTrackingEnabled = False
             Dim EntryID As Long = g_My1099EntriesID
 
-            ' If no entry is found, First throws. The Catch then selects the first box number and
-            ' skips clearing the add flag, so OK adds a new record.
-            Dim NewInfo = (From t In db.Main_1099 Where t.Id.Equals(EntryID)).First()
+            ' If no entry is found, FirstOrDefault returns Nothing. The first box number is then
+            ' selected and the add flag is left set, so OK adds a new record.
+            Dim NewInfo = (From t In db.Main_1099 Where t.Id.Equals(EntryID)).FirstOrDefault()
             If Not NewInfo Is Nothing Then
                 With NewInfo
                     ' With DropDownList, this Text only takes effect if it matches an item, so the
@@ -225,12 +225,18 @@ Friend Class Form_1099_INT
                     CheckBox2.Checked = IIf(NewInfo.Field22 = "X", True, False)
                     txtField12.Text = .Field23
                 End With
+
+                ' This is reached only after a record has loaded, which switches OK to updating it.
+                g_blnAddNewInformation = False
+            Else
+                cmbBoxNumber.SelectedIndex = 0
             End If
 
-            ' This is reached only after a record has loaded, which switches OK to updating it.
-            g_blnAddNewInformation = False
-
         Catch ex As Exception
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
 
         End Try
