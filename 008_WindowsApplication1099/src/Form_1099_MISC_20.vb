@@ -65,14 +65,14 @@ Friend Class Form_1099_MISC_20
             End If
 
             newMyEntry.Payroll = False
-            newMyEntry.FederalAmount = Val(txtField4.Text)
+            newMyEntry.FederalAmount = ToDecimal(txtField4.Text)
             newMyEntry.VendorBoxAmount = GetBoxAmount()
             ' Box 4 goes only to FederalAmount, and txtField12, txtField14 and the two state rows
             ' are left out of the total. With box 1 at 100.00, box 4 at 25.00 and box 13 at 50.00,
-            ' the total is 150 and the federal amount is 25. Val treats an empty box as 0.
-            newMyEntry.TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) _
-                                   + Val(txtField3.Text) + Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) _
-                                   + Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField13.Text)
+            ' the total is 150 and the federal amount is 25. ToDecimal treats an empty box as 0.
+            newMyEntry.TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) _
+                                   + ToDecimal(txtField3.Text) + ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) _
+                                   + ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField13.Text)
             newMyEntry.CreateDate = Now
 
             _databaseContext.Main_1099.InsertOnSubmit(newMyEntry)
@@ -97,23 +97,23 @@ Friend Class Form_1099_MISC_20
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
 
             Case "1"
-                GetBoxAmount = Val(txtField1.Text)
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "2"
-                GetBoxAmount = Val(txtField2.Text)
+                GetBoxAmount = ToDecimal(txtField2.Text)
             Case "3"
-                GetBoxAmount = Val(txtField3.Text)
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "5"
-                GetBoxAmount = Val(txtField5.Text)
+                GetBoxAmount = ToDecimal(txtField5.Text)
             Case "6"
-                GetBoxAmount = Val(txtField6.Text)
+                GetBoxAmount = ToDecimal(txtField6.Text)
             Case "8"
-                GetBoxAmount = Val(txtField8.Text)
+                GetBoxAmount = ToDecimal(txtField8.Text)
             Case "9"
-                GetBoxAmount = Val(txtField9.Text)
+                GetBoxAmount = ToDecimal(txtField9.Text)
             Case "10"
-                GetBoxAmount = Val(txtField10.Text)
+                GetBoxAmount = ToDecimal(txtField10.Text)
             Case "13B"
-                GetBoxAmount = Val(txtField13.Text)
+                GetBoxAmount = ToDecimal(txtField13.Text)
         End Select
     End Function
 
@@ -167,11 +167,11 @@ Friend Class Form_1099_MISC_20
                 If g_strYear = "2021" Then
                     newMyEntry.Field23 = TextBox1.Text & ""
                 End If
-                newMyEntry.FederalAmount = Val(txtField4.Text)
+                newMyEntry.FederalAmount = ToDecimal(txtField4.Text)
                 newMyEntry.VendorBoxAmount = GetBoxAmount()
-                newMyEntry.TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) _
-                                      + Val(txtField3.Text) + Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) _
-                                      + Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField13.Text)
+                newMyEntry.TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) _
+                                      + ToDecimal(txtField3.Text) + ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) _
+                                      + ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField13.Text)
                 newMyEntry.ChangedDate = Now
                 ' The context still tracks the loaded entity, so dropping this reference does not
                 ' discard the edits that SubmitChanges writes next.
@@ -266,11 +266,11 @@ Friend Class Form_1099_MISC_20
 
 
                 End With
-            End If
 
-            ' Reached only when nothing above threw. ActOk_Click uses this flag to choose between
-            ' insert and update.
-            g_blnAddNewInformation = False
+                ' Reached only when a row loaded. ActOk_Click uses this flag to choose between
+                ' insert and update.
+                g_blnAddNewInformation = False
+            End If
 
         Catch ex As Exception
             cmbBoxNumber.SelectedIndex = 0
