@@ -66,7 +66,8 @@ Friend Class Form_1099_MISC_24
                                              Val(txtField6.Text) + _
                                              Val(txtField8.Text) + _
                                              Val(txtField9.Text) + _
-                                             Val(txtField10.Text)
+                                             Val(txtField10.Text) + _
+                                             Val(TextBox1.Text)
             Else
                 newInformation.TotalAmount = Val(txtField1.Text) + _
                                              Val(txtField2.Text) + _
@@ -76,6 +77,7 @@ Friend Class Form_1099_MISC_24
                                              Val(txtField8.Text) + _
                                              Val(txtField9.Text) + _
                                              Val(txtField10.Text) + _
+                                             Val(TextBox1.Text) + _
                                              Val(txtField13.Text)
             End If
 
