@@ -135,9 +135,9 @@ Friend Class Form_1099_NEC
             ' This context only reads the record, so change tracking is not needed.
             db.ObjectTrackingEnabled = False
             my1099TranID = CLng(g_My1099EntriesID)
-            ' With no saved record, First throws, and the Catch preselects the first box number.
+            ' With no saved record, FirstOrDefault returns Nothing and the first box number is preselected.
             Dim objOrigin As Main_1099 =
-                        (From p In db.Main_1099 Where p.Id.Equals(my1099TranID)).First
+                        (From p In db.Main_1099 Where p.Id.Equals(my1099TranID)).FirstOrDefault
 
             If objOrigin IsNot Nothing Then
                 With objOrigin
@@ -162,14 +162,20 @@ Friend Class Form_1099_NEC
                     CheckBox3.Checked = IIf(.Field10 = "X", True, False)
 
                 End With
-            End If
 
-            ' This is reached only when a record loaded, so Save updates that record instead of
-            ' inserting.
-            g_blnAddNewInformation = False
+                ' This is reached only when a record loaded, so Save updates that record instead of
+                ' inserting.
+                g_blnAddNewInformation = False
+            Else
+                cmbBoxNumber.SelectedIndex = 0
+            End If
 
         Catch ex As Exception
             cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
         End Try
     End Sub
 
