@@ -237,6 +237,10 @@ Partial Class Form_1099_NEC_26
 
             ' Any failure above, including no entry for the Id, lands here. Fields already filled
             ' stay, and the box falls back to the first item.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, vbOKOnly + vbExclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
 
         End Try
