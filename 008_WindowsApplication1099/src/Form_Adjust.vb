@@ -62,6 +62,7 @@ Friend Class Form_Adjust
 
     Private Sub SavePrinterSettings()
         ' A form must be selected in the list.
+        If Me.cmb1099Form.SelectedItem Is Nothing Then Exit Sub
         SaveAdjustFormInformation(Me.cmb1099Form.SelectedItem.ToString, CInt(Me.NumericUpDown1.Value), CInt(Me.NumericUpDown2.Value))
     End Sub
 
@@ -84,7 +85,7 @@ Friend Class Form_Adjust
     End Sub
 
     Private Sub Form_Adjust_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not Me.cmb1099Form.Focused Then
             ' KeyPreview lets the form see Enter before any control does.
             SendKeys.Send("{Tab}")
         End If
