@@ -26,6 +26,7 @@ Public Class Form_ImportOldAME
         ' A count of 1 means only the header row exists, so no employees were read.
         If C1FlexGrid2.Rows.Count = 1 Then
             MsgBox("There is no Payroll Employee Records ", MsgBoxStyle.Exclamation, g_MSGText)
+            C1FlexGrid2.Redraw = True
             Exit Sub
         End If
 
@@ -57,6 +58,7 @@ Public Class Form_ImportOldAME
         ' A count of 1 means only the header row exists, so no GL vendors were read.
         If C1FlexGrid1.Rows.Count = 1 Then
             MsgBox("There is no GL Vendor Records ", MsgBoxStyle.Exclamation, g_MSGText)
+            C1FlexGrid1.Redraw = True
             Exit Sub
         End If
 
@@ -262,12 +264,12 @@ Public Class Form_ImportOldAME
 
                 Case 2
                     If chkSelectAllPR.Checked Then
-                        ProgressBar1.Maximum = (C1FlexGrid1.Rows.Count - 1)
-                        For Each drv In C1FlexGrid1.Rows
+                        ProgressBar1.Maximum = (C1FlexGrid2.Rows.Count - 1)
+                        For Each drv In C1FlexGrid2.Rows
                             If drv.Index > 0 Then
-                                strResult = FindVendorID(C1FlexGrid1.GetData(drv.Index, 1).ToString)
+                                strResult = FindVendorID(C1FlexGrid2.GetData(drv.Index, 1).ToString)
                                 If strResult.Length <> 0 Then
-                                    strMSG = "The Vendor #" & C1FlexGrid1.GetData(drv.Index, 1).ToString & " is already in table."
+                                    strMSG = "The Vendor #" & C1FlexGrid2.GetData(drv.Index, 1).ToString & " is already in table."
                                     MsgBox(strMSG, MsgBoxStyle.Information, g_MSGText)
                                 Else
                                     AddNewPRVendor(drv.Index)
@@ -276,11 +278,11 @@ Public Class Form_ImportOldAME
                             End If
                         Next
                     Else
-                        ProgressBar1.Maximum = C1FlexGrid1.Rows.Selected.Count
+                        ProgressBar1.Maximum = C1FlexGrid2.Rows.Selected.Count
                         For Each drv In C1FlexGrid2.Rows.Selected
-                            strResult = FindVendorID(C1FlexGrid1.GetData(drv.Index, 1).ToString)
+                            strResult = FindVendorID(C1FlexGrid2.GetData(drv.Index, 1).ToString)
                             If strResult.Length <> 0 Then
-                                strMSG = "The Vendor #" & C1FlexGrid1.GetData(drv.Index, 1).ToString & " is already in table."
+                                strMSG = "The Vendor #" & C1FlexGrid2.GetData(drv.Index, 1).ToString & " is already in table."
                                 MsgBox(strMSG, MsgBoxStyle.Information, g_MSGText)
                             Else
                                 AddNewPRVendor(drv.Index)
@@ -348,26 +350,26 @@ Public Class Form_ImportOldAME
 
             Dim newAddress As New Main_AddressInfo()
 
-            newAddress.Address1 = C1FlexGrid1.GetData(intLine, 4).ToString & ""
-            newAddress.Address2 = C1FlexGrid1.GetData(intLine, 5).ToString & ""
-            newAddress.City = C1FlexGrid1.GetData(intLine, 6).ToString & ""
+            newAddress.Address1 = C1FlexGrid2.GetData(intLine, 4).ToString & ""
+            newAddress.Address2 = C1FlexGrid2.GetData(intLine, 5).ToString & ""
+            newAddress.City = C1FlexGrid2.GetData(intLine, 6).ToString & ""
             ' The state is upper-cased so it matches the two-letter codes used by cmbState.
-            newAddress.State = C1FlexGrid1.GetData(intLine, 7).ToString.ToUpper & ""
-            newAddress.Zip = C1FlexGrid1.GetData(intLine, 8).ToString & ""
-            newAddress.Phone = C1FlexGrid1.GetData(intLine, 9).ToString & ""
+            newAddress.State = C1FlexGrid2.GetData(intLine, 7).ToString.ToUpper & ""
+            newAddress.Zip = C1FlexGrid2.GetData(intLine, 8).ToString & ""
+            newAddress.Phone = C1FlexGrid2.GetData(intLine, 9).ToString & ""
 
             db.Main_AddressInfo.InsertOnSubmit(newAddress)
             db.SubmitChanges()
 
             Dim newVendor As New Main_Vendors()
 
-            newVendor.VendorID = C1FlexGrid1.GetData(intLine, 1).ToString & ""
+            newVendor.VendorID = C1FlexGrid2.GetData(intLine, 1).ToString & ""
             ' The name is built from two cells joined by a space.
-            newVendor.VendorName = C1FlexGrid1.GetData(intLine, 2).ToString & " " & C1FlexGrid1.GetData(intLine, 3).ToString
-            newVendor.FederalID = C1FlexGrid1.GetData(intLine, 10).ToString & ""
+            newVendor.VendorName = C1FlexGrid2.GetData(intLine, 2).ToString & " " & C1FlexGrid2.GetData(intLine, 3).ToString
+            newVendor.FederalID = C1FlexGrid2.GetData(intLine, 10).ToString & ""
             newVendor.IdAddressInfo = newAddress.Id
             newVendor.Type1099 = strVendorType
-            newVendor.BoxNumber1099 = C1FlexGrid1.GetData(intLine, 14).ToString.ToUpper & ""
+            newVendor.BoxNumber1099 = C1FlexGrid2.GetData(intLine, 14).ToString.ToUpper & ""
 
             db.Main_Vendors.InsertOnSubmit(newVendor)
             ' The vendor is saved before the 1099 record because newRecord.VendorID takes
@@ -379,31 +381,31 @@ Public Class Form_ImportOldAME
             newRecord.Type1099 = strVendorType
             ' IIf returns Object, so the flag is set to 1 only when the cell text is "TRUE" (in
             ' any case), and 0 otherwise.
-            newRecord.Void = IIf(C1FlexGrid1.GetData(intLine, 15).ToString.ToUpper = "TRUE", 1, 0)
-            newRecord.Corrected = IIf(C1FlexGrid1.GetData(intLine, 16).ToString.ToUpper = "TRUE", 1, 0)
-            newRecord.Field1 = IIf(C1FlexGrid1.GetData(intLine, 17).ToString.ToUpper = "TRUE", "TRUE", "")
-            newRecord.Field2 = C1FlexGrid1.GetData(intLine, 18).ToString & ""
-            newRecord.Field3 = C1FlexGrid1.GetData(intLine, 19).ToString & ""
-            newRecord.Field4 = C1FlexGrid1.GetData(intLine, 20).ToString & ""
-            newRecord.Field5 = C1FlexGrid1.GetData(intLine, 21).ToString & ""
-            newRecord.Field6 = C1FlexGrid1.GetData(intLine, 22).ToString & ""
-            newRecord.Field7 = C1FlexGrid1.GetData(intLine, 23).ToString & ""
-            newRecord.Field8 = C1FlexGrid1.GetData(intLine, 24).ToString & ""
-            newRecord.Field9 = C1FlexGrid1.GetData(intLine, 25).ToString & ""
-            newRecord.Field10 = IIf(C1FlexGrid1.GetData(intLine, 26).ToString.ToUpper = "TRUE", "TRUE", "")
-            newRecord.Field11 = C1FlexGrid1.GetData(intLine, 27).ToString & ""
-            newRecord.Field12 = C1FlexGrid1.GetData(intLine, 28).ToString & ""
-            newRecord.Field13 = C1FlexGrid1.GetData(intLine, 29).ToString & ""
-            newRecord.Field14 = C1FlexGrid1.GetData(intLine, 30).ToString & ""
-            newRecord.Field15 = C1FlexGrid1.GetData(intLine, 31).ToString & ""
-            newRecord.Field16 = C1FlexGrid1.GetData(intLine, 32).ToString & ""
-            newRecord.Field17 = C1FlexGrid1.GetData(intLine, 33).ToString & ""
-            newRecord.Field18 = C1FlexGrid1.GetData(intLine, 34).ToString & ""
-            newRecord.Field19 = C1FlexGrid1.GetData(intLine, 35).ToString & ""
-            newRecord.Field20 = C1FlexGrid1.GetData(intLine, 36).ToString & ""
-            newRecord.Field21 = C1FlexGrid1.GetData(intLine, 37).ToString & ""
-            newRecord.Field22 = C1FlexGrid1.GetData(intLine, 38).ToString & ""
-            newRecord.Field23 = C1FlexGrid1.GetData(intLine, 39).ToString & ""
+            newRecord.Void = IIf(C1FlexGrid2.GetData(intLine, 15).ToString.ToUpper = "TRUE", 1, 0)
+            newRecord.Corrected = IIf(C1FlexGrid2.GetData(intLine, 16).ToString.ToUpper = "TRUE", 1, 0)
+            newRecord.Field1 = IIf(C1FlexGrid2.GetData(intLine, 17).ToString.ToUpper = "TRUE", "TRUE", "")
+            newRecord.Field2 = C1FlexGrid2.GetData(intLine, 18).ToString & ""
+            newRecord.Field3 = C1FlexGrid2.GetData(intLine, 19).ToString & ""
+            newRecord.Field4 = C1FlexGrid2.GetData(intLine, 20).ToString & ""
+            newRecord.Field5 = C1FlexGrid2.GetData(intLine, 21).ToString & ""
+            newRecord.Field6 = C1FlexGrid2.GetData(intLine, 22).ToString & ""
+            newRecord.Field7 = C1FlexGrid2.GetData(intLine, 23).ToString & ""
+            newRecord.Field8 = C1FlexGrid2.GetData(intLine, 24).ToString & ""
+            newRecord.Field9 = C1FlexGrid2.GetData(intLine, 25).ToString & ""
+            newRecord.Field10 = IIf(C1FlexGrid2.GetData(intLine, 26).ToString.ToUpper = "TRUE", "TRUE", "")
+            newRecord.Field11 = C1FlexGrid2.GetData(intLine, 27).ToString & ""
+            newRecord.Field12 = C1FlexGrid2.GetData(intLine, 28).ToString & ""
+            newRecord.Field13 = C1FlexGrid2.GetData(intLine, 29).ToString & ""
+            newRecord.Field14 = C1FlexGrid2.GetData(intLine, 30).ToString & ""
+            newRecord.Field15 = C1FlexGrid2.GetData(intLine, 31).ToString & ""
+            newRecord.Field16 = C1FlexGrid2.GetData(intLine, 32).ToString & ""
+            newRecord.Field17 = C1FlexGrid2.GetData(intLine, 33).ToString & ""
+            newRecord.Field18 = C1FlexGrid2.GetData(intLine, 34).ToString & ""
+            newRecord.Field19 = C1FlexGrid2.GetData(intLine, 35).ToString & ""
+            newRecord.Field20 = C1FlexGrid2.GetData(intLine, 36).ToString & ""
+            newRecord.Field21 = C1FlexGrid2.GetData(intLine, 37).ToString & ""
+            newRecord.Field22 = C1FlexGrid2.GetData(intLine, 38).ToString & ""
+            newRecord.Field23 = C1FlexGrid2.GetData(intLine, 39).ToString & ""
 
             db.Main_1099.InsertOnSubmit(newRecord)
             db.SubmitChanges()
@@ -424,12 +426,12 @@ Public Class Form_ImportOldAME
 
             Dim newAddress As New Main_AddressInfo()
 
-            newAddress.Address1 = C1FlexGrid1.GetData(intLine, 3).ToString & ""
-            newAddress.Address2 = C1FlexGrid1.GetData(intLine, 4).ToString & ""
-            newAddress.City = C1FlexGrid1.GetData(intLine, 5).ToString & ""
-            newAddress.State = C1FlexGrid1.GetData(intLine, 6).ToString.ToUpper & ""
-            newAddress.Zip = C1FlexGrid1.GetData(intLine, 7).ToString & ""
-            newAddress.Phone = C1FlexGrid1.GetData(intLine, 8).ToString & ""
+            newAddress.Address1 = C1FlexGrid1.GetData(intLine, 4).ToString & ""
+            newAddress.Address2 = C1FlexGrid1.GetData(intLine, 5).ToString & ""
+            newAddress.City = C1FlexGrid1.GetData(intLine, 6).ToString & ""
+            newAddress.State = C1FlexGrid1.GetData(intLine, 7).ToString.ToUpper & ""
+            newAddress.Zip = C1FlexGrid1.GetData(intLine, 8).ToString & ""
+            newAddress.Phone = C1FlexGrid1.GetData(intLine, 9).ToString & ""
 
             db.Main_AddressInfo.InsertOnSubmit(newAddress)
             ' Submitted before the vendor is built, because the vendor row takes newAddress.Id as
@@ -448,9 +450,9 @@ Public Class Form_ImportOldAME
                     strVendorType = "MR"
                 Case "X_MISC_PAID_PAY"
                     strVendorType = "MR"
-                Case "X_FICayFICA"
+                Case "X_FICAYFICA"
                     strVendorType = "MR"
-                Case "X_FICAMedcanAKPERS"
+                Case "X_FICAMEDCANAKPERS"
                     strVendorType = "MR"
                 Case "ATTY"
                     strVendorType = "MR"
@@ -783,14 +785,14 @@ Public Class Form_ImportOldAME
             With dataSet.Tables("abc")
 
                 For i As Integer = 0 To .Rows.Count - 1
-                    ' The sign depends on the second selected column. A row reading "C" adds Val
-                    ' of the first column, and any other value subtracts it. For example the rows
-                    ' (100,"C") and (30,"D") give 70. Val takes only the leading numeric part, so
+                    ' The sign depends on the first selected column. A row reading "C" adds Val
+                    ' of the second column, and any other value subtracts it. For example the rows
+                    ' ("C",100) and ("D",30) give 70. Val takes only the leading numeric part, so
                     ' non-numeric text counts as 0.
-                    If .Rows(i).Item(1).ToString = "C" Then
-                        decReturn = decReturn + Val(.Rows(i).Item(0).ToString)
+                    If .Rows(i).Item(0).ToString = "C" Then
+                        decReturn = decReturn + Val(.Rows(i).Item(1).ToString)
                     Else
-                        decReturn = decReturn - Val(.Rows(i).Item(0).ToString)
+                        decReturn = decReturn - Val(.Rows(i).Item(1).ToString)
                     End If
                 Next
             End With
