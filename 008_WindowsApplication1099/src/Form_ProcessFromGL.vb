@@ -55,7 +55,7 @@ Partial Friend Class Form_ProcessFromGL
             End If
 
         Catch ex As Exception
-
+            MsgBox("Code Error: " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Process Exception...")
         End Try
 
     End Sub
@@ -111,7 +111,7 @@ Partial Friend Class Form_ProcessFromGL
 
             ProgressBar1.Minimum = 0
             ProgressBar1.Step = 1
-            ProgressBar1.Maximum = Vendors.Count - 1
+            ProgressBar1.Maximum = Math.Max(0, Vendors.Count - 1)
 
             For i As Integer = 0 To Vendors.Count - 1
 
@@ -164,6 +164,7 @@ Partial Friend Class Form_ProcessFromGL
             ErrorFile.g_strTextMSG = "Check Error File for Problems..."
             If ErrorFile.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            ErrorFile.Dispose()
 
             Me.Close()
 
