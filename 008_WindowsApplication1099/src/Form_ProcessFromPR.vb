@@ -23,13 +23,13 @@ Friend Class Form_ProcessFromPR
 
             For X As Integer = C1FlexGrid.Rows.Fixed To C1FlexGrid.Rows.Count - 1
 
-                Dim lnRowID As Long = CLng(C1FlexGrid(X, 10))
+                Dim lnRowID As Long = CLng(C1FlexGrid.Rows(X).UserData)
                 lnVendorID = 0
                 lnEntryID = 0
 
                 ' The vendor link is written only when a record was created. A failed row is
                 ' skipped but still advances the progress bar.
-                If AddNew1099FromPayroll(C1FlexGrid(X, 1), C1FlexGrid(X, 2).ToString, lnEntryID) = True Then
+                If AddNew1099FromPayroll(CLng(C1FlexGrid(X, 2)), C1FlexGrid(X, 1).ToString, lnEntryID) = True Then
 
                     Try
                         Using db As New MyDatabaseContext(g_strConnectionString)
@@ -129,6 +129,7 @@ Friend Class Form_ProcessFromPR
                             C1FlexGrid(C1FlexGrid.Rows.Count - 1, 8) = (reader("TaxableYear")).ToString & ""
                             C1FlexGrid(C1FlexGrid.Rows.Count - 1, 9) = (reader("TaxID")).ToString & ""
                             C1FlexGrid(C1FlexGrid.Rows.Count - 1, 10) = (reader("Amount_Processed")).ToString & ""
+                            C1FlexGrid.Rows(C1FlexGrid.Rows.Count - 1).UserData = reader("EntryID")
                         End While
                     End Using
                 Catch ex As Exception
