@@ -3,7 +3,7 @@ Imports WindowsApplication_1099.WindowsApplication_1099
 Friend Class Form_QuickEntry1099
 
     ''' <summary>
-    ''' True when no stored row was loaded for the current vendor, form and year. Update deletes the
+    ''' True when no stored row was loaded or saved for the current vendor, form and year. Update deletes the
     ''' old rows only when this is False.
     ''' </summary>
     Private blnFlag As Boolean = True
@@ -90,6 +90,7 @@ Friend Class Form_QuickEntry1099
             End If
             ' Val reads up to the first character it cannot parse.
             AddQuickEntry1099(g_MyVendorID, cmb1099Form.SelectedItem.ToString, cmbBoxNumber.SelectedItem.ToString.ToUpper, CType(Val(txtAmount.Text), Decimal))
+            blnFlag = False
             txtAmount.Text = String.Empty
 
         End If
