@@ -86,6 +86,7 @@ Public Class MainForm1099
         g_ReportIndex = 3
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        form.Dispose()
     End Sub
 
     Private Sub ActVendorsForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -99,6 +100,7 @@ Public Class MainForm1099
         form.Text = "Vendors"
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        form.Dispose()
     End Sub
 
     Private Sub ActExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -113,6 +115,7 @@ Public Class MainForm1099
         Dim form As New AddNewForm1099
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        form.Dispose()
     End Sub
 
     Private Sub ActPrint1096_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrint1096.Click
@@ -144,6 +147,7 @@ Public Class MainForm1099
         Dim form As New Form_Print1099
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        form.Dispose()
     End Sub
 
     Private Function SelectedCompany() As Boolean
@@ -198,6 +202,7 @@ Public Class MainForm1099
         form.Text = "Vendors"
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        form.Dispose()
     End Sub
 
     Private Sub RibbonButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton2.Click
@@ -233,6 +238,7 @@ Public Class MainForm1099
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        form.Dispose()
     End Sub
 
     Private Sub RibbonButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton5.Click
@@ -244,6 +250,7 @@ Public Class MainForm1099
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        form.Dispose()
     End Sub
 
     Private Sub RibbonButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton6.Click
@@ -255,6 +262,7 @@ Public Class MainForm1099
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        form.Dispose()
     End Sub
 
     Private Sub RibbonButton25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButton25.Click
@@ -265,6 +273,7 @@ Public Class MainForm1099
         Dim form As New Form_Adjust
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        form.Dispose()
     End Sub
 
     Private Sub helpConfigButton_Click(sender As Object, e As EventArgs) Handles helpConfigButton.Click
