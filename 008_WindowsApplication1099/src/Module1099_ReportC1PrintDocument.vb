@@ -192,7 +192,7 @@ Partial Friend Class Module1099_ReportC1PrintDocument
         rt.Cells(1, 6).Text = "<%#[YTD AMOUNT]%>"
         rt.Cells(1, 6).Style.Parents = styCap
         ' data group
-        Dim dataGroup As TableVectorGroup = rt.RowGroups(1, 6)
+        Dim dataGroup As TableVectorGroup = rt.RowGroups(1, 1)
         ' assgn data binding here
         dataGroup.DataBinding.DataSource = data
         Dim c As C1.C1Preview.TableCol = rt.Cols(0)
