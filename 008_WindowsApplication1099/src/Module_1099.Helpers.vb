@@ -157,7 +157,7 @@ Partial Module Module_1099
     ''' <summary> Function : Retrieve Company Information from Database... </summary>
     Friend Sub RetrieveCompanyInfomation(ByRef ht_temp As Hashtable)
         ' Hashtable.Add throws on a duplicate key, so the table passed in must be empty. A failure
-        ' part way is swallowed and leaves only the entries added so far.
+        ' part way empties the table and shows a message.
         Try
 
             Dim _securityControl As New WELSANOR.MainSecurityManager
@@ -192,7 +192,9 @@ Partial Module Module_1099
             End If
 
         Catch _ex As Exception
-
+            ht_temp.Clear()
+            MsgBox("Error during retrieving company information" & vbNewLine & _ex.Message _
+                   , MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
@@ -214,7 +216,7 @@ Partial Module Module_1099
                 ht_temp.Add(0, _result.VendorID & "")
                 ht_temp.Add(1, _result.VendorName & "")
                 ' The Federal ID is decrypted with no Nothing check. If that throws, the table
-                ' holds only keys 0 and 1.
+                ' is emptied and a message is shown.
                 ht_temp.Add(2, _securityControl.StringDecrypt(_result.FederalID, g_MSGText))
                 ht_temp.Add(3, _result.Main_AddressInfo.Address1 & "")
                 ht_temp.Add(4, _result.Main_AddressInfo.Address2 & "")
@@ -231,6 +233,9 @@ Partial Module Module_1099
             End If
 
         Catch _ConnectionEx As Exception
+            ht_temp.Clear()
+            MsgBox("Error during retrieving vendor information" & vbNewLine & _ConnectionEx.Message _
+                   , MsgBoxStyle.Exclamation, g_MSGText)
         End Try
 
     End Sub
