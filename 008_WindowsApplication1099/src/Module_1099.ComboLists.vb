@@ -16,6 +16,7 @@ Partial Module Module_1099
 #Disable Warning IDE1006 ' Naming Styles
     Sub GetVendorList(ByRef cmbBox As ComboBox)
 #Enable Warning IDE1006 ' Naming Styles
+        cmbBox.DataSource = Nothing
         cmbBox.Items.Clear()
         Dim context As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
         ' LINQ to SQL needs this set before any query runs. The results are read-only and cannot
@@ -36,6 +37,7 @@ Partial Module Module_1099
 #Disable Warning IDE1006 ' Naming Styles
     Sub GetDepartmentList(ByRef cmbBox As ComboBox)
 #Enable Warning IDE1006 ' Naming Styles
+        cmbBox.DataSource = Nothing
         cmbBox.Items.Clear()
         Dim context As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
         context.ObjectTrackingEnabled = False
