@@ -190,6 +190,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1096_23()
@@ -197,6 +198,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1096_20()
@@ -204,6 +206,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -215,6 +218,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1098_E()
@@ -222,6 +226,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1098_E_26()
@@ -229,6 +234,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1098_T()
@@ -236,6 +242,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1098_T_26()
@@ -243,6 +250,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_A()
@@ -250,6 +258,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_B()
@@ -257,6 +266,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_B_26()
@@ -264,6 +274,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_C()
@@ -271,6 +282,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_NEC()
@@ -278,6 +290,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -288,6 +301,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_NEC_26()
@@ -295,6 +309,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_OID()
@@ -302,6 +317,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_DIV()
@@ -309,6 +325,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_INT()
@@ -316,6 +333,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_K()
@@ -323,6 +341,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_K_26()
@@ -330,6 +349,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -341,6 +361,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_MISC_22()
@@ -348,6 +369,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_MISC_24()
@@ -355,6 +377,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_MISC_26()
@@ -362,6 +385,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_PATR()
@@ -369,6 +393,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_Q()
@@ -376,6 +401,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -386,6 +412,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_R()
@@ -393,6 +420,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_R_26()
@@ -400,6 +428,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_S()
@@ -407,6 +436,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_S_26()
@@ -414,6 +444,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
     Friend Sub Show_1099_SA()
@@ -421,6 +452,7 @@ Partial Module Module_1099
         If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
         End If
+        frm.Dispose()
     End Sub
 
 End Module
