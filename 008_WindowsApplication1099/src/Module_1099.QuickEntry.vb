@@ -263,7 +263,7 @@ Partial Module Module_1099
                             Case "3"
                                 .Field11 = strConvertedValue
                             Case "4"
-                                .Field13 = strConvertedValue
+                                .Field12 = strConvertedValue
                             Case "5A"
                                 .Field13 = strConvertedValue
                             Case "5B"
@@ -283,7 +283,7 @@ Partial Module Module_1099
                             Case "8"
                                 .Field22 = strConvertedValue
                             Case "6"
-                                .Field11 = strConvertedValue
+                                .Field21 = strConvertedValue
                             Case "9A"
                                 .Field14 = strConvertedValue
                                 .TotalAmount = CDec(strConvertedValue)
