@@ -32,12 +32,14 @@ Partial Module Module_PrintForms
         Dim CurPdfRect As RectangleF = C1PdfDocument1.PageRectangle
         Dim StringFormat As New System.Drawing.StringFormat()
         Dim ss As New MainSecurityManager()
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {myFont, myImage})
         Try
 
             Dim MainID As Long
             StringFormat.LineAlignment = StringAlignment.Center
             StringFormat.Alignment = StringAlignment.Near
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             ' The rectangle is 25 units high and uses LineAlignment Center, so each string is
             ' centred vertically about 12 units below the Y that is set.
             CurPdfRect = New RectangleF(x, y, 1000, 25)
@@ -57,7 +59,7 @@ Partial Module Module_PrintForms
                     Dim strRoom As String = String.Empty
                     Dim strAddress2 As String = String.Empty
 
-                    Dim Rec_VMain As Main_Vendors = (From PRT In db.Main_Vendors Where PRT.Id.Equals(VendorID)).First
+                    Dim Rec_VMain As Main_Vendors = (From PRT In db.Main_Vendors Where PRT.Id.Equals(VendorID)).FirstOrDefault
                     If Rec_VMain IsNot Nothing Then
                         ' i_tmp counts forms on the current page. A third form starts a new page,
                         ' which needs the same background image and a reset rectangle.
@@ -179,6 +181,7 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
         Catch ex As Exception
             ' Any failure stops the loop at the current row. Forms already drawn stay in the
             ' document passed in by reference.
