@@ -60,22 +60,22 @@ Partial Module Module_PrintForms
                 End If
 
                 gMainId = C1FlexGrid1.Item(i, 1)
-                Company_1099 = Db98.Main_1099.Where(Function(E) E.Id.Equals(gMainId)).First()
+                Company_1099 = Db98.Main_1099.Where(Function(E) E.Id.Equals(gMainId)).FirstOrDefault()
                 If Company_1099 Is Nothing Then
                     Continue For
                 End If
                 Dim g_VendorId As String = Company_1099.VendorID.ToString()
                 Dim AddressLine1 As String = String.Empty
                 Dim AddressLine2 As String = String.Empty
-                Vendors = Db98.Main_Vendors.Where(Function(E) E.Id.Equals(g_VendorId)).First()
+                Vendors = Db98.Main_Vendors.Where(Function(E) E.Id.Equals(g_VendorId)).FirstOrDefault()
                 If Vendors IsNot Nothing Then
                     ' A fourth return starts a new page. The row counter and rectangle are reset,
-                    ' and the background is redrawn for every copy except C1.
+                    ' and the background is redrawn when one was loaded.
                     If g_row = g_RowCount Then
                         g_row = 0
                         C1PdfDocument1.NewPage()
                         g_rectagle = New RectangleF(x, y, 1000, 25)
-                        If Not g_My1099Copy = g_Copy_C1 Then
+                        If g_Img IsNot Nothing Then
                             C1PdfDocument1.DrawImage(g_Img, C1PdfDocument1.PageRectangle)
                         End If
                     End If
