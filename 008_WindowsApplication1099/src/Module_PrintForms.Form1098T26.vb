@@ -37,12 +37,13 @@ Partial Module Module_PrintForms
         rec = C1PdfDocument1.PageRectangle
         sf = New StringFormat()
         Dim objSecurity As WELSANOR.MainSecurityManager = New WELSANOR.MainSecurityManager()
+        Dim db As MyDatabaseContext = Nothing
 
         Try
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            db = New MyDatabaseContext(g_strConnectionString)
 
             ' Each field is drawn in a 1000 by 25 band. With LineAlignment Center, the text is
             ' centred vertically on the band's Y.
@@ -232,6 +233,8 @@ Partial Module Module_PrintForms
         Catch ex As Exception
             ' Any failure ends the whole loop. Pages already drawn stay in the document.
             MsgBox(eHJNYN113(17676) & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+        Finally
+            If db IsNot Nothing Then db.Dispose()
         End Try
 
     End Sub
