@@ -9,19 +9,19 @@ Module Module_XML
     ''' </summary>
     Friend Sub GetDatabasePathInformation(ByRef strSourceDatabasePath As String)
         If File.Exists("Fenvotro.xml") Then
-            Dim xReader As XmlReader = New XmlTextReader("Fenvotro.xml")
+            Using xReader As XmlReader = New XmlTextReader("Fenvotro.xml")
             Do While xReader.Read()
                 Select Case xReader.NodeType
                     Case XmlNodeType.Element
                         Select Case xReader.Name
                             Case "PATH"
-                                ' ReadInnerXml returns raw markup, so escaped characters such as
-                                ' &amp; stay escaped.
-                                strSourceDatabasePath = xReader.ReadInnerXml.ToString
+                                ' ReadElementContentAsString returns the text content, so escaped
+                                ' characters such as &amp; are unescaped.
+                                strSourceDatabasePath = xReader.ReadElementContentAsString()
                         End Select
                 End Select
             Loop
-            xReader.Close()
+            End Using
         End If
     End Sub
 
@@ -65,6 +65,7 @@ Module Module_XML
         ' directory.
         If File.Exists(strCurrentDirectory & "Fenvotro.xml") Then
             xReader = New XmlTextReader(strCurrentDirectory & "Fenvotro.xml")
+            Using xReader
             Do While xReader.Read()
                 xnodetype = xReader.NodeType
                 Select Case xnodetype
@@ -78,7 +79,7 @@ Module Module_XML
                         End Select
                 End Select
             Loop
-            xReader.Close()
+            End Using
         End If
     End Sub
 End Module
