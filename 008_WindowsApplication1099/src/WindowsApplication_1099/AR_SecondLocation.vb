@@ -163,6 +163,9 @@ Public Class AR_SecondLocation
 		End Get
 		Set
 			If (Me._IdSalesTaxes.Equals(value) = false) Then
+				If Me._AR_SalesTaxes.HasLoadedOrAssignedValue Then
+					Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+				End If
 				Me.SendPropertyChanging
 				Me._IdSalesTaxes = value
 				Me.SendPropertyChanged("IdSalesTaxes")
