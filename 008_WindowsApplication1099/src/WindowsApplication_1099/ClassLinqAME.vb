@@ -185,7 +185,7 @@ Public Class PR_LocalityRateInfo
                 Else
                     Me._IdLocalCode = Nothing
                 End If
-                Me.SendPropertyChanged("PR_LocalityCode_")
+                Me.SendPropertyChanged("PR_LocalityCode")
             End If
         End Set
     End Property
@@ -349,7 +349,7 @@ Public Class PR_MiscDeduction
                     Me._IdDescription = Nothing
                     Me._IdDescription = Nothing
                 End If
-                Me.SendPropertyChanged("PR_Descriptions_")
+                Me.SendPropertyChanged("PR_Descriptions")
             End If
         End Set
     End Property
