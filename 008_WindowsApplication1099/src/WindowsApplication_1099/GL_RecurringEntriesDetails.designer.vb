@@ -113,6 +113,9 @@ Namespace WindowsApplication_1099
             End Get
             Set(ByVal value As System.Nullable(Of Long))
                 If (Me._IdRecurringEntries.Equals(value) = False) Then
+                    If Me._GL_RecurringEntries.HasLoadedOrAssignedValue Then
+                        Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                    End If
                     Me.SendPropertyChanging
                     Me._IdRecurringEntries = value
                     Me.SendPropertyChanged("IdRecurringEntries")
