@@ -158,9 +158,12 @@ Public Class Main_BusinessInfo
             ' Nullable equality treats two empty values as equal, so clearing an already empty key
             ' raises no events.
             If (Me._IdAddressInfo.Equals(value) = False) Then
+                If Me._Main_AddressInfo.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.SendPropertyChanging()
-                ' Setting the key alone does not update or clear an address that was already
-                ' loaded into Main_AddressInfo. The two can disagree until the record is reloaded.
+                ' Once an address is loaded into or assigned to Main_AddressInfo, the key cannot
+                ' be changed on its own; change Main_AddressInfo instead.
                 Me._IdAddressInfo = value
                 Me.SendPropertyChanged("IdAddressInfo")
             End If
