@@ -176,6 +176,9 @@ Public Class Main_CheckRegister
         End Get
         Set
             If (Me._IdCheckingAccount.Equals(value) = false) Then
+                If Me._Main_CheckingAccounts.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.SendPropertyChanging
                 Me._IdCheckingAccount = value
                 Me.SendPropertyChanged(eHJNYN113(71984))
@@ -336,6 +339,9 @@ Public Class Main_CheckRegister
         End Get
         Set
             If (Me._IdEmployee.Equals(value) = false) Then
+                If Me._PR_EmployeeInfo.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.SendPropertyChanging
                 Me._IdEmployee = value
                 Me.SendPropertyChanged(eHJNYN113(72318))
