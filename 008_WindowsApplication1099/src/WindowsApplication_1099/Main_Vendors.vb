@@ -255,9 +255,12 @@ Public Class Main_Vendors
             Return Me._IdAddressInfo
         End Get
         Set
-            ' Setting only the key does not update or reload Main_AddressInfo. The reference can
-            ' disagree with the key until it is loaded again.
+            ' Setting only the key does not update or reload Main_AddressInfo, so the key cannot
+            ' be changed once the reference has been loaded or assigned.
             If (Me._IdAddressInfo.Equals(value) = false) Then
+                If Me._Main_AddressInfo.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.SendPropertyChanging
                 Me._IdAddressInfo = value
                 Me.SendPropertyChanged("IdAddressInfo")
