@@ -119,6 +119,9 @@ Public Class PR_DeductionInformation
 		End Get
 		Set
 			If (Me._IdDescription.Equals(value) = false) Then
+				If Me._PR_Descriptions.HasLoadedOrAssignedValue Then
+					Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+				End If
 				Me.SendPropertyChanging
 				Me._IdDescription = value
 				Me.SendPropertyChanged("IdDescription")
