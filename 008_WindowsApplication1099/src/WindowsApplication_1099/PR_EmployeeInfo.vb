@@ -1019,8 +1019,9 @@ Public Class PR_EmployeeInfo
     End Property
     
     ''' <summary>
-    ''' Writing this key does not read or update the Main_AddressInfo reference. The two agree only
-    ''' when the address is set through Main_AddressInfo.
+    ''' Writing this key does not update the Main_AddressInfo reference, and it throws once that
+    ''' reference has been loaded or assigned. The two agree only when the address is set through
+    ''' Main_AddressInfo.
     ''' </summary>
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="idAddress", Storage:="_IdAddress", DbType:="BigInt")>  _
     Public Property IdAddress() As System.Nullable(Of Long)
@@ -1029,6 +1030,9 @@ Public Class PR_EmployeeInfo
         End Get
         Set
             If (Me._IdAddress.Equals(value) = false) Then
+                If (Me._Main_AddressInfo.HasLoadedOrAssignedValue) Then
+                    Throw New ForeignKeyReferenceAlreadyHasValueException
+                End If
                 Me.SendPropertyChanging
                 Me._IdAddress = value
                 Me.SendPropertyChanged("IdAddress")
