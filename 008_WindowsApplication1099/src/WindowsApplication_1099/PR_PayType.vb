@@ -290,8 +290,8 @@ Public Class PR_PayType
     End Property
     
     ''' <summary>
-    ''' This writes only the key; the PR_Descriptions reference already held is not touched by this
-    ''' setter.
+    ''' This writes only the key and throws once the PR_Descriptions reference has been loaded or
+    ''' assigned; change PR_Descriptions instead.
     ''' </summary>
     <Global.System.Data.Linq.Mapping.ColumnAttribute(Name:="idDescription", Storage:="_IdDescription", DbType:="BigInt")>  _
     Public Property IdDescription() As System.Nullable(Of Long)
@@ -300,6 +300,9 @@ Public Class PR_PayType
         End Get
         Set
             If (Me._IdDescription.Equals(value) = false) Then
+                If Me._PR_Descriptions.HasLoadedOrAssignedValue Then
+                    Throw New System.Data.Linq.ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.SendPropertyChanging
                 Me._IdDescription = value
                 Me.SendPropertyChanged("IdDescription")
