@@ -341,6 +341,9 @@ Public Class PR_PreTaxDeduction
 		End Get
 		Set
 			If (Me._IdDescription.Equals(value) = false) Then
+				If Me._PR_Descriptions.HasLoadedOrAssignedValue Then
+					Throw New ForeignKeyReferenceAlreadyHasValueException()
+				End If
 				Me.SendPropertyChanging
 				Me._IdDescription = value
 				Me.SendPropertyChanged("IdDescription")
