@@ -61,11 +61,13 @@ Partial Class Form_1099_B_26
                 .Field30 = IIf(CheckBox9.Checked, "checkbox9", "")   '/// Bitcoin
                 .Field31 = IIf(CheckBox10.Checked, "checkbox10", "")   '/// CUSIP Number on File
                 .Field32 = IIf(CheckBox11.Checked, "checkbox11", "")   '/// FATCA Filing Requirement
-                .FederalAmount = Val(txtField4.Text)
+                ' ToDecimal reads the box text in the current culture, as Leave formats it and the
+                ' print reads it.
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
                 ' Sums txtField1d and txtField13, for example "250.00" and "12.50" give 262.5. An
-                ' empty box counts as 0 through Val.
-                .TotalAmount = Val(txtField1d.Text) + Val(txtField13.Text)
+                ' empty box counts as 0 through ToDecimal.
+                .TotalAmount = ToDecimal(txtField1d.Text) + ToDecimal(txtField13.Text)
                 .CreateDate = Now
                 ' Field33 is written only for years after 2018. For earlier years it stays unset
                 ' here, and UpdateInfo leaves the stored value untouched.
@@ -83,8 +85,8 @@ Partial Class Form_1099_B_26
     End Sub
 
     ''' <summary>
-    ''' Returns the amount of the box chosen in cmbBoxNumber, read with Val from the matching text
-    ''' box.
+    ''' Returns the amount of the box chosen in cmbBoxNumber, read with ToDecimal from the matching
+    ''' text box.
     ''' </summary>
     Private Function GetBoxAmount() As Decimal
         GetBoxAmount = 0
@@ -92,23 +94,23 @@ Partial Class Form_1099_B_26
         ' and any box not listed yields 0.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1D"
-                GetBoxAmount = Val(txtField1d.Text)
+                GetBoxAmount = ToDecimal(txtField1d.Text)
             Case "1E"
-                GetBoxAmount = Val(txtField1e.Text)
+                GetBoxAmount = ToDecimal(txtField1e.Text)
             Case "1G"
-                GetBoxAmount = Val(txtField1g.Text)
+                GetBoxAmount = ToDecimal(txtField1g.Text)
             Case "1"
-                GetBoxAmount = Val(txtField4.Text)
+                GetBoxAmount = ToDecimal(txtField4.Text)
             Case "2"
-                GetBoxAmount = Val(txtField8.Text)
+                GetBoxAmount = ToDecimal(txtField8.Text)
             Case "3"
-                GetBoxAmount = Val(txtField9.Text)
+                GetBoxAmount = ToDecimal(txtField9.Text)
             Case "4"
-                GetBoxAmount = Val(txtField10.Text)
+                GetBoxAmount = ToDecimal(txtField10.Text)
             Case "5"
-                GetBoxAmount = Val(txtField11.Text)
+                GetBoxAmount = ToDecimal(txtField11.Text)
             Case "6"
-                GetBoxAmount = Val(txtField13.Text)
+                GetBoxAmount = ToDecimal(txtField13.Text)
         End Select
     End Function
 
@@ -170,9 +172,9 @@ Partial Class Form_1099_B_26
                     If g_strYear > 2018 Then
                         .Field33 = IIf(CheckBox12.Checked, "checkbox12", "")
                     End If
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1d.Text) + Val(txtField13.Text)
+                    .TotalAmount = ToDecimal(txtField1d.Text) + ToDecimal(txtField13.Text)
                     .ChangedDate = Now
                 End With
                 db.SubmitChanges()
