@@ -64,11 +64,13 @@ Friend Class Form_1099_DIV
             With WriteNew_1099_Vendor_BOX
 
                 .Payroll = False
-                .FederalAmount = Val(txtField4.Text)
+                ' ToDecimal reads the box text in the current culture, as Leave formats it and the
+                ' print reads it.
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
                 ' TotalAmount adds only boxes 1a, 2a, 3, 9, 10 and 12, and empty boxes count as 0.
                 ' For example, 1a = 100.00, 2a = 50.00 and 3 = 10.00 give 160.
-                .TotalAmount = Val(txtField1a.Text) + Val(txtField2a.Text) + Val(txtField3.Text) + Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField12.Text)
+                .TotalAmount = ToDecimal(txtField1a.Text) + ToDecimal(txtField2a.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField12.Text)
                 .CreateDate = Now()
             End With
 
@@ -93,29 +95,29 @@ Friend Class Form_1099_DIV
         Dim curAmount As Decimal = 0
         strSelected = cmbBoxNumber.SelectedItem.ToString.ToUpper
 
-        If strSelected = BOXTYPE_DIV_1A Then curAmount = Val(txtField1a.Text)
-        If strSelected = BOXTYPE_DIV_1B Then curAmount = Val(txtField1b.Text)
-        If strSelected = BOXTYPE_DIV_2A Then curAmount = Val(txtField2a.Text)
-        If strSelected = BOXTYPE_DIV_2B Then curAmount = Val(txtField2b.Text)
-        If strSelected = BOXTYPE_DIV_2E Then curAmount = Val(txtField2e.Text)
-        If strSelected = BOXTYPE_DIV_2F Then curAmount = Val(txtField2f.Text)
+        If strSelected = BOXTYPE_DIV_1A Then curAmount = ToDecimal(txtField1a.Text)
+        If strSelected = BOXTYPE_DIV_1B Then curAmount = ToDecimal(txtField1b.Text)
+        If strSelected = BOXTYPE_DIV_2A Then curAmount = ToDecimal(txtField2a.Text)
+        If strSelected = BOXTYPE_DIV_2B Then curAmount = ToDecimal(txtField2b.Text)
+        If strSelected = BOXTYPE_DIV_2E Then curAmount = ToDecimal(txtField2e.Text)
+        If strSelected = BOXTYPE_DIV_2F Then curAmount = ToDecimal(txtField2f.Text)
 
         If strSelected = BOXTYPE_DIV_3 Then
-            curAmount = Val(txtField3.Text)
+            curAmount = ToDecimal(txtField3.Text)
         End If
-        If strSelected = BOXTYPE_DIV_4 Then curAmount = Val(txtField4.Text)
-        If strSelected = BOXTYPE_DIV_5 Then curAmount = Val(txtField5.Text)
+        If strSelected = BOXTYPE_DIV_4 Then curAmount = ToDecimal(txtField4.Text)
+        If strSelected = BOXTYPE_DIV_5 Then curAmount = ToDecimal(txtField5.Text)
 
         If strSelected = BOXTYPE_DIV_6 Then
-            curAmount = Val(txtField6.Text)
+            curAmount = ToDecimal(txtField6.Text)
         End If
-        If strSelected = BOXTYPE_DIV_7 Then curAmount = Val(txtField7.Text)
+        If strSelected = BOXTYPE_DIV_7 Then curAmount = ToDecimal(txtField7.Text)
 
         If strSelected = BOXTYPE_DIV_9 Then
-            curAmount = Val(txtField9.Text)
+            curAmount = ToDecimal(txtField9.Text)
         End If
-        If strSelected = BOXTYPE_DIV_10 Then curAmount = Val(txtField10.Text)
-        If strSelected = BOXTYPE_DIV_12 Then curAmount = Val(txtField12.Text)
+        If strSelected = BOXTYPE_DIV_10 Then curAmount = ToDecimal(txtField10.Text)
+        If strSelected = BOXTYPE_DIV_12 Then curAmount = ToDecimal(txtField12.Text)
         Return curAmount
     End Function
 
@@ -160,9 +162,9 @@ Friend Class Form_1099_DIV
                     .Field24 = txtField13.Text
                     .Field25 = txtField2c.Text
                     .Field26 = txtField2d.Text
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1a.Text) + Val(txtField2a.Text) + Val(txtField3.Text) + Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField12.Text)
+                    .TotalAmount = ToDecimal(txtField1a.Text) + ToDecimal(txtField2a.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField12.Text)
                     .ChangedDate = Now()
 
                 End With
