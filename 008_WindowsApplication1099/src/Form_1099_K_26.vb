@@ -59,9 +59,11 @@ Friend Class Form_1099_K_26
 
                 ' Payroll is always False for this form.
                 .Payroll = False
-                .FederalAmount = Val(txtField4.Text)
+                ' ToDecimal reads the box text in the current culture, as Leave formats it and the
+                ' print reads it.
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
-                .TotalAmount = Val(txtField1a.Text)
+                .TotalAmount = ToDecimal(txtField1a.Text)
                 .CreateDate = Now
             End With
             _DataContext.Main_1099.InsertOnSubmit(tbRecord)
@@ -82,7 +84,7 @@ Friend Class Form_1099_K_26
         GetBoxAmount = 0
         Dim strBoxNumber As String = cmbBoxNumber.SelectedItem.ToString.ToUpper
         If strBoxNumber = "1A" Then
-            GetBoxAmount = Val(txtField1a.Text)
+            GetBoxAmount = ToDecimal(txtField1a.Text)
         End If
     End Function
 
@@ -131,9 +133,9 @@ Friend Class Form_1099_K_26
                     .Field31 = txtField1d_1.Text
                     .Field32 = txtField1d_2.Text
 
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1a.Text)
+                    .TotalAmount = ToDecimal(txtField1a.Text)
                     ' Updates set ChangedDate and leave CreateDate as it was at insert.
                     .ChangedDate = Now
 
