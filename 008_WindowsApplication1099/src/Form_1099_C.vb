@@ -30,11 +30,11 @@ Class Form_1099_C
             With newMain
                 .Payroll = False
                 .FederalAmount = 0
-                ' Only boxes 2, 3 and 7 give an amount; any other box stores 0. Val reads up to
-                ' the first non-numeric character, so "125.50" gives 125.50.
+                ' Only boxes 2, 3 and 7 give an amount; any other box stores 0. ToDecimal reads
+                ' the box text in the current culture, as Leave formats it, so "125.50" gives 125.50.
                 .VendorBoxAmount = GetBoxAmount()
                 ' The total always comes from txtField2, whichever box is selected.
-                .TotalAmount = Val(txtField2.Text)
+                .TotalAmount = ToDecimal(txtField2.Text)
                 .CreateDate = Now
             End With
             db.Main_1099.InsertOnSubmit(newMain)
@@ -53,11 +53,11 @@ Class Form_1099_C
 
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "2"
-                decAmount = Val(txtField2.Text)
+                decAmount = ToDecimal(txtField2.Text)
             Case "3"
-                decAmount = Val(txtField3.Text)
+                decAmount = ToDecimal(txtField3.Text)
             Case "7"
-                decAmount = Val(txtField7.Text)
+                decAmount = ToDecimal(txtField7.Text)
         End Select
 
         GetBoxAmount = decAmount
@@ -89,7 +89,7 @@ Class Form_1099_C
                     .Field9 = txtField7.Text
                     .FederalAmount = 0
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField2.Text)
+                    .TotalAmount = ToDecimal(txtField2.Text)
                     .ChangedDate = Now
                 End With
                 db.SubmitChanges()
