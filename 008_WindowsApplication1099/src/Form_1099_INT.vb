@@ -53,12 +53,12 @@ Friend Class Form_1099_INT
                 .Field22 = IIf(CheckBox2.Checked, "X", "")
                 .Field23 = txtField12.Text & ""
                 .Payroll = False
-                .FederalAmount = Val(txtField4.Text)
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
-                ' TotalAmount adds boxes 1, 3, 8, 10, 11 and 13. Val reads digits up to the first
-                ' character it can't parse and turns an empty box into 0, so "100.00" and "25.50"
-                ' give 125.5.
-                .TotalAmount = Val(txtField1.Text) + Val(txtField3.Text) + Val(txtField8.Text) + Val(txtField10.Text) + Val(txtField11.Text) + Val(txtField13.Text)
+                ' TotalAmount adds boxes 1, 3, 8, 10, 11 and 13. ToDecimal reads the box text in the
+                ' current culture, as Leave formats it, and turns an empty box into 0, so "100.00"
+                ' and "25.50" give 125.5.
+                .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField8.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField11.Text) + ToDecimal(txtField13.Text)
                 .CreateDate = Now
             End With
 
@@ -81,27 +81,27 @@ Friend Class Form_1099_INT
         ' with no Case, such as 7 or 12, leave the amount at 0.
         Select Case cmbBoxNumber.SelectedItem.ToString().ToUpper
             Case "1"
-                GetBoxAmount = Val(txtField1.Text)
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "2"
-                GetBoxAmount = Val(txtField2.Text)
+                GetBoxAmount = ToDecimal(txtField2.Text)
             Case "3"
-                GetBoxAmount = Val(txtField3.Text)
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "4"
-                GetBoxAmount = Val(txtField4.Text)
+                GetBoxAmount = ToDecimal(txtField4.Text)
             Case "5"
-                GetBoxAmount = Val(txtField5.Text)
+                GetBoxAmount = ToDecimal(txtField5.Text)
             Case "6"
-                GetBoxAmount = Val(txtField6.Text)
+                GetBoxAmount = ToDecimal(txtField6.Text)
             Case "8"
-                GetBoxAmount = Val(txtField8.Text)
+                GetBoxAmount = ToDecimal(txtField8.Text)
             Case "9"
-                GetBoxAmount = Val(txtField9.Text)
+                GetBoxAmount = ToDecimal(txtField9.Text)
             Case "10"
-                GetBoxAmount = Val(txtField10.Text)
+                GetBoxAmount = ToDecimal(txtField10.Text)
             Case "11"
-                GetBoxAmount = Val(txtField11.Text)
+                GetBoxAmount = ToDecimal(txtField11.Text)
             Case "13"
-                GetBoxAmount = Val(txtField13.Text)
+                GetBoxAmount = ToDecimal(txtField13.Text)
 
         End Select
 
@@ -143,9 +143,9 @@ Friend Class Form_1099_INT
                     .Field21 = txtField17_2.Text
                     .Field22 = IIf(CheckBox2.Checked, "X", "")
                     .Field23 = txtField12.Text & ""
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text) + Val(txtField3.Text) + Val(txtField8.Text) + Val(txtField10.Text) + Val(txtField11.Text) + Val(txtField13.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField8.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField11.Text) + ToDecimal(txtField13.Text)
                     .ChangedDate = Now
                 End With
 
