@@ -47,9 +47,9 @@ Class Form_1099_K
             With qry
                 .Payroll = 0 ' Default to False
                 ' Empty or non-numeric text becomes 0 here rather than raising an error.
-                .FederalAmount = Val(txtField4.Text)
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
-                .TotalAmount = Val(txtField1a.Text)
+                .TotalAmount = ToDecimal(txtField1a.Text)
                 .CreateDate = Now
             End With
 
@@ -71,9 +71,9 @@ Class Form_1099_K
         Dim var As String = cmbBoxNumber.SelectedItem.ToString().ToUpper()
 
         If var = "1A" Then
-            ' Val reads leading digits and stops at the first character it cannot parse, so
-            ' Val("1234.50") = 1234.5 and Val("") = 0.
-            lvarTotal = Val(txtField1a.Text)
+            ' ToDecimal reads the box text in the current culture, as Leave formats it, so
+            ' "1234.50" gives 1234.5 and "" gives 0.
+            lvarTotal = ToDecimal(txtField1a.Text)
         End If
 
         Return lvarTotal
@@ -124,9 +124,9 @@ Class Form_1099_K
                     .Field28 = IIf(CheckBox5.Checked, "X", "")
                     .Field29 = TextBox1.Text
                     .Field30 = TextBox2.Text
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1a.Text)
+                    .TotalAmount = ToDecimal(txtField1a.Text)
                     .ChangedDate = Now
                 End With
                 db.SubmitChanges()
