@@ -42,11 +42,11 @@ Partial Class Form_1099_OID
 
             With NewRecord
                 .Payroll = False
-                .FederalAmount = CDec(Val(txtField4.Text))
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
-                ' Only boxes 1, 2, 5, 6 and 8 are summed. Val reads the leading number and gives 0
-                ' for empty text, so 100.00, 25.50, "", 10 and 4.50 give 140.00.
-                .TotalAmount = CDec(Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text))
+                ' Only boxes 1, 2, 5, 6 and 8 are summed. ToDecimal reads the box text in the current
+                ' culture and gives 0 for empty text, so 100.00, 25.50, "", 10 and 4.50 give 140.00.
+                .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text)
                 .CreateDate = Now
             End With
 
@@ -68,23 +68,23 @@ Partial Class Form_1099_OID
         GetBoxAmount = 0
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1A"
-                GetBoxAmount = CDec(Val(txtField1.Text))
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "2"
-                GetBoxAmount = CDec(Val(txtField2.Text))
+                GetBoxAmount = ToDecimal(txtField2.Text)
             Case "3"
-                GetBoxAmount = CDec(Val(txtField3.Text))
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "4"
-                GetBoxAmount = CDec(Val(txtField4.Text))
+                GetBoxAmount = ToDecimal(txtField4.Text)
             Case "5"
-                GetBoxAmount = CDec(Val(txtField5.Text))
+                GetBoxAmount = ToDecimal(txtField5.Text)
             Case "6"
-                GetBoxAmount = CDec(Val(txtField6.Text))
+                GetBoxAmount = ToDecimal(txtField6.Text)
             Case "8"
-                GetBoxAmount = CDec(Val(txtField8.Text))
+                GetBoxAmount = ToDecimal(txtField8.Text)
             Case "9"
-                GetBoxAmount = CDec(Val(txtField9.Text))
+                GetBoxAmount = ToDecimal(txtField9.Text)
             Case "10"
-                GetBoxAmount = CDec(Val(txtField10.Text))
+                GetBoxAmount = ToDecimal(txtField10.Text)
         End Select
     End Function 'GetBoxAmount
     Private Sub UpdateInfo()
@@ -118,9 +118,9 @@ Partial Class Form_1099_OID
                 EditRecord.Field19 = IIf(CheckBox2.Checked = True, "X", "")
                 EditRecord.Field20 = txtField10.Text
                 EditRecord.Field21 = txtField11.Text
-                EditRecord.FederalAmount = CDec(Val(txtField4.Text))
+                EditRecord.FederalAmount = ToDecimal(txtField4.Text)
                 EditRecord.VendorBoxAmount = GetBoxAmount()
-                EditRecord.TotalAmount = CDec(Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text))
+                EditRecord.TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text)
                 EditRecord.ChangedDate = Now
                 TempDatabaseContext.SubmitChanges()
             End If
