@@ -44,7 +44,7 @@ Friend Class Form_1098
 
                 objMain_1099.FederalAmount = 0
                 objMain_1099.VendorBoxAmount = GetBoxAmount()
-                objMain_1099.TotalAmount = Val(txtField1.Text) + Val(txtField6.Text)
+                objMain_1099.TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField6.Text)
                 objMain_1099.CreateDate = Now
 
                 dbContext.Main_1099.InsertOnSubmit(objMain_1099)
@@ -70,9 +70,9 @@ Friend Class Form_1098
 
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "FIELD1"
-                cmbBoxNumber1 = Val(txtField1.Text)
+                cmbBoxNumber1 = ToDecimal(txtField1.Text)
             Case "FIELD6"
-                cmbBoxNumber1 = Val(txtField6.Text)
+                cmbBoxNumber1 = ToDecimal(txtField6.Text)
         End Select
 
         Return cmbBoxNumber1
@@ -120,7 +120,7 @@ Friend Class Form_1098
                     objMain_1099.Field7 = IIf(CheckBox1.Checked = True, "STATE", "")
                     objMain_1099.FederalAmount = 0.0
                     objMain_1099.VendorBoxAmount = GetBoxAmount()
-                    objMain_1099.TotalAmount = (Val(txtField1.Text) + Val(txtField6.Text))
+                    objMain_1099.TotalAmount = (ToDecimal(txtField1.Text) + ToDecimal(txtField6.Text))
                     objMain_1099.ChangedDate = Now
 
                     dbContext.SubmitChanges()
@@ -290,7 +290,7 @@ Friend Class Form_1098
     Private Sub TextaAmountBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles txtField1.Leave, txtField2.Leave, txtField4.Leave, txtField5.Leave, txtField6.Leave
         Try
-            ' Rounds to two places without group separators, so the amounts Val reads stay whole. Text
+            ' Rounds to two places in the current culture, as the save reads it with ToDecimal. Text
             ' CDec cannot parse, including empty text, is cleared.
             Dim dblVal As Decimal = CDec(sender.Text)
             sender.Text = Decimal.Round(dblVal, 2).ToString("0.00")
