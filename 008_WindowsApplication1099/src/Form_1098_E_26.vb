@@ -32,10 +32,10 @@ Friend Class Form_1098_E_26
                 .Field2 = IIf(CheckBox1.Checked, "x", "")
                 .Payroll = False
                 .FederalAmount = 0
-                ' Val reads the leading number and yields 0 for empty text, so "" saves 0 and
-                ' "12.50" saves 12.5, while Field1 keeps the raw text.
-                .VendorBoxAmount = CDec(Val(txtField1.Text))
-                .TotalAmount = CDec(Val(txtField1.Text))
+                ' ToDecimal reads the box text in the current culture and yields 0 for empty text,
+                ' so "" saves 0 and "12.50" saves 12.5, while Field1 keeps the raw text.
+                .VendorBoxAmount = ToDecimal(txtField1.Text)
+                .TotalAmount = ToDecimal(txtField1.Text)
                 .CreateDate = Now
             End With
             myDB.Main_1099.InsertOnSubmit(oNew)
@@ -60,8 +60,8 @@ Friend Class Form_1098_E_26
                 Main1099.Field1 = txtField1.Text
                 Main1099.Field2 = IIf(CheckBox1.Checked, "x", "")
                 Main1099.FederalAmount = 0
-                Main1099.VendorBoxAmount = CDec(Val(txtField1.Text))
-                Main1099.TotalAmount = CDec(Val(txtField1.Text))
+                Main1099.VendorBoxAmount = ToDecimal(txtField1.Text)
+                Main1099.TotalAmount = ToDecimal(txtField1.Text)
                 Main1099.ChangedDate = Now()
                 db.SubmitChanges()
             End If
