@@ -82,21 +82,21 @@ Friend Class Form_1098_T
     Private Function GetBoxAmount() As Decimal
         Dim myDecimal As Decimal = 0
 
-        ' Only amount boxes are matched; any other box number gives 0, and Val reads empty text as
-        ' 0.
+        ' Only amount boxes are matched; any other box number gives 0, and ToDecimal reads empty text
+        ' as 0.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                myDecimal = Val(txtField1.Text)
+                myDecimal = ToDecimal(txtField1.Text)
             Case "2"
-                myDecimal = Val(txtField2.Text)
+                myDecimal = ToDecimal(txtField2.Text)
             Case "4"
-                myDecimal = Val(txtField4.Text)
+                myDecimal = ToDecimal(txtField4.Text)
             Case "5"
-                myDecimal = Val(txtField5.Text)
+                myDecimal = ToDecimal(txtField5.Text)
             Case "6"
-                myDecimal = Val(txtField6.Text)
+                myDecimal = ToDecimal(txtField6.Text)
             Case "10"
-                myDecimal = Val(txtField10.Text)
+                myDecimal = ToDecimal(txtField10.Text)
 
         End Select
 
