@@ -44,21 +44,21 @@ Friend Class Form_1098_T_26
 
     Private Function GetBoxAmount() As Decimal
         GetBoxAmount = 0.0
-        ' Box "2" and any box number not listed here give 0. Val reads only the leading number, so
-        ' "" gives 0 and "12.50" gives 12.5.
+        ' Box "2" and any box number not listed here give 0. ToDecimal reads the box text in the
+        ' current culture, so "" gives 0 and "12.50" gives 12.5.
         Select Case Me.cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                GetBoxAmount = Val(Me.txtField1.Text)
+                GetBoxAmount = ToDecimal(Me.txtField1.Text)
             Case "2"
                 GetBoxAmount = 0.0
             Case "3"
-                GetBoxAmount = Val(Me.txtField4.Text)
+                GetBoxAmount = ToDecimal(Me.txtField4.Text)
             Case "4"
-                GetBoxAmount = Val(Me.txtField5.Text)
+                GetBoxAmount = ToDecimal(Me.txtField5.Text)
             Case "5"
-                GetBoxAmount = Val(Me.txtField6.Text)
+                GetBoxAmount = ToDecimal(Me.txtField6.Text)
             Case "10"
-                GetBoxAmount = Val(Me.txtField10.Text)
+                GetBoxAmount = ToDecimal(Me.txtField10.Text)
         End Select
     End Function
 
