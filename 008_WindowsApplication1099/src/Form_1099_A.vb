@@ -49,12 +49,12 @@ Friend Class Form_1099_A
     Private Function GetBoxAmount() As Decimal
         Dim Value As Decimal = 0
         ' Box A takes its amount from txtField2 and box B from txtField4. Any other box gives 0.
-        ' Val reads leading digits, so "12.50" gives 12.5.
+        ' ToDecimal reads the box text in the current culture, so "12.50" gives 12.5.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case ("A")
-                Value = Val(txtField2.Text)
+                Value = ToDecimal(txtField2.Text)
             Case ("B")
-                Value = Val(txtField4.Text)
+                Value = ToDecimal(txtField4.Text)
         End Select
         Return Value
     End Function
