@@ -248,6 +248,10 @@ Friend Class Form_1099_DIV
             ' First throws when no row matches the id. Company or vendor lookup errors also land
             ' here. In either case the first box number is selected and g_blnAddNewInformation
             ' keeps its value.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
