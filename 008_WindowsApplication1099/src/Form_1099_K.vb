@@ -216,6 +216,10 @@ Class Form_1099_K
             ' lands here, leaving the remaining fields blank. Selecting the first item keeps
             ' SelectedItem from being Nothing when AddNewInfo or GetBoxAmount later calls ToString
             ' on it.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
 
