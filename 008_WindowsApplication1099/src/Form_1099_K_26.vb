@@ -236,6 +236,10 @@ Friend Class Form_1099_K_26
         Catch ex As Exception
             ' For a new entry no row matches the ID, so First throws and lands here. The first box
             ' number is selected, and g_blnAddNewInformation keeps its value, so OK still inserts.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
