@@ -220,7 +220,13 @@ Partial Class Form_1099_OID
         Catch ex As Exception
             ' This is the path for a new entry or a failed company or vendor lookup: the first box
             ' number in the list is selected so later SelectedItem calls have a value.
-            cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation Then
+                cmbBoxNumber.SelectedIndex = 0
+            Else
+                ' An entry being edited did not load: OK would overwrite it with these boxes.
+                MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            End If
         End Try
     End Sub 'RetrieveInfomation
     Private Sub Form_1099_OID_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
