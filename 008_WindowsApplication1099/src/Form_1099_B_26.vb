@@ -285,6 +285,10 @@ Partial Class Form_1099_B_26
         Catch ex As Exception
             ' This needs at least one item in cmbBoxNumber, which is why Load fills the list
             ' before calling RetrieveInfomation.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
