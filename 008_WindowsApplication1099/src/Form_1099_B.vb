@@ -267,6 +267,10 @@ Partial Class Form_1099_B
         Catch ex As Exception
             ' Reached whenever no row has g_My1099EntriesID. The payer and vendor boxes may
             ' already be filled by then. Needs at least one item loaded by Get1099BoxNumberList.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
