@@ -139,6 +139,10 @@ Friend Class Form_1099_A
         Catch ex As Exception
             ' When no saved entry matches, First throws and the first box number is selected
             ' instead. g_blnAddNewInformation then keeps its previous value.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             Me.cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
