@@ -121,6 +121,10 @@ Friend Class Form_1098_E
         Catch ex As Exception
             ' Picks the first box number for a new entry. This needs the list filled by
             ' Get1099BoxNumberList beforehand.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
 
