@@ -125,6 +125,10 @@ Friend Class Form_1098_E_26
         Catch ex As Exception
             ' Any failure while loading, including a missing entry, falls back to the first box
             ' number in the list.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
