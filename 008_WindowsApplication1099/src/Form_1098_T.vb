@@ -249,10 +249,14 @@ Friend Class Form_1098_T
             'Change g_blnAddNewInformation to False
             g_blnAddNewInformation = False
 
-        Catch
+        Catch ex As Exception
 
             ' Any failure ends here, including no saved row; fields filled before the failure keep
             ' their values and the box list falls back to its first item.
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
 
