@@ -157,6 +157,10 @@ Friend Class Form_1098_T_26
             ' a new one.
             g_blnAddNewInformation = False
         Catch ex As Exception
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
