@@ -104,6 +104,7 @@ Friend Class Form_1099_Q_25
             If updateMain IsNot Nothing Then
 
                 With updateMain
+                    .BoxNumber = cmbBoxNumber.SelectedItem.ToString.ToUpper + ""
                     .Void = IIf(chkVoid.Checked = True, 1, 0)
                     .Corrected = IIf(chkCorrected.Checked = True, 1, 0)
                     .Field1 = txtField1.Text
