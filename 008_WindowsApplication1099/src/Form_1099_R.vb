@@ -56,11 +56,11 @@ Partial Friend Class Form_1099_R
             vendorInfo.Field30 = txtFieldDateOfPayment.Text & ""
 
             vendorInfo.Payroll = False
-            ' The federal amount comes from box 4 and the total from box 1; Val reads only the
-            ' leading number of the text.
-            vendorInfo.FederalAmount = CDec(Val(txtField4.Text))
+            ' The federal amount comes from box 4 and the total from box 1, read in the current
+            ' culture as the Leave handler formats them.
+            vendorInfo.FederalAmount = ToDecimal(txtField4.Text)
             vendorInfo.VendorBoxAmount = GetBoxAmount()
-            vendorInfo.TotalAmount = CDec(Val(txtField1.Text))
+            vendorInfo.TotalAmount = ToDecimal(txtField1.Text)
             vendorInfo.CreateDate = Now
             db.Main_1099.InsertOnSubmit(vendorInfo)
             db.SubmitChanges()
@@ -80,23 +80,23 @@ Partial Friend Class Form_1099_R
         Dim strBoxNumber As String = cmbBoxNumber.SelectedItem.ToString.ToUpper
         Select Case strBoxNumber
             Case "1"
-                GetBoxAmount = CDec(Val(txtField1.Text))
-            Case "2a"
-                GetBoxAmount = CDec(Val(txtField2a.Text))
+                GetBoxAmount = ToDecimal(txtField1.Text)
+            Case "2A"
+                GetBoxAmount = ToDecimal(txtField2a.Text)
             Case "3"
-                GetBoxAmount = CDec(Val(txtField3.Text))
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "4"
-                GetBoxAmount = CDec(Val(txtField4.Text))
+                GetBoxAmount = ToDecimal(txtField4.Text)
             Case "5"
-                GetBoxAmount = CDec(Val(txtField5.Text))
+                GetBoxAmount = ToDecimal(txtField5.Text)
             Case "6"
-                GetBoxAmount = CDec(Val(txtField6.Text))
+                GetBoxAmount = ToDecimal(txtField6.Text)
             Case "8"
-                GetBoxAmount = CDec(Val(txtField8.Text))
-            Case "9b"
-                GetBoxAmount = CDec(Val(txtField9b.Text))
+                GetBoxAmount = ToDecimal(txtField8.Text)
+            Case "9B"
+                GetBoxAmount = ToDecimal(txtField9b.Text)
             Case "10"
-                GetBoxAmount = CDec(Val(txtField10.Text))
+                GetBoxAmount = ToDecimal(txtField10.Text)
         End Select
     End Function
     ''' <summary>
@@ -147,9 +147,9 @@ Partial Friend Class Form_1099_R
                     .Field29 = IIf(CheckBox4.Checked, "X", "")
                     .Field30 = txtFieldDateOfPayment.Text & ""
 
-                    .FederalAmount = CDec(Val(txtField4.Text))
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = CDec(Val(txtField1.Text))
+                    .TotalAmount = ToDecimal(txtField1.Text)
                     .ChangedDate = Now
                 End With
                 ' Saves only the fields set above; CreateDate and the ownership columns keep their
