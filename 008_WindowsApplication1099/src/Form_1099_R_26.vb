@@ -252,7 +252,12 @@ Partial Class Form_1099_R_26
         Catch ex As Exception
             ' Reached when no row has this ID, since First throws on an empty result, or when the
             ' company or vendor lookup fails. The form then starts on the first box number, and
-            ' g_blnAddNewInformation keeps its value, so OK inserts a new row.
+            ' g_blnAddNewInformation keeps its value, so OK inserts a new row. An entry opened for
+            ' editing that fails to load is reported, and OK is turned off so it cannot be saved over.
+            If g_blnAddNewInformation = False Then
+                MsgBox("Failed to retrieve 1099 information: " & ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
