@@ -128,7 +128,12 @@ Friend Class Form_1099_SA
             g_blnAddNewInformation = False
         Catch ex As Exception
             ' When no row has the current ID, First throws and ends up here. The first box is
-            ' selected, and g_blnAddNewInformation keeps its value, so OK inserts.
+            ' selected, and g_blnAddNewInformation keeps its value, so OK inserts. An entry opened
+            ' for editing that fails to load is reported, and OK is turned off.
+            If g_blnAddNewInformation = False Then
+                MsgBox("Error while retrieving information: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
