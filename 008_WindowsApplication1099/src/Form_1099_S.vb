@@ -25,7 +25,7 @@ Friend Class Form_1099_S
             info.FederalAmount = 0
             info.VendorBoxAmount = GetBoxAmount()
             ' TotalAmount always comes from txtField2, whatever box is chosen.
-            info.TotalAmount = Val(txtField2.Text)
+            info.TotalAmount = ToDecimal(txtField2.Text)
             info.CreateDate = Now
             db.Main_1099.InsertOnSubmit(info)
             db.SubmitChanges()
@@ -44,9 +44,9 @@ Friend Class Form_1099_S
         Dim _amount As Decimal = 0
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                _amount = Val(txtField2.Text)
+                _amount = ToDecimal(txtField2.Text)
             Case "2"
-                _amount = Val(txtField5.Text)
+                _amount = ToDecimal(txtField5.Text)
         End Select
         Return _amount
     End Function
@@ -71,7 +71,7 @@ Friend Class Form_1099_S
                     .Field8 = txtField5.Text
                     .FederalAmount = 0
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField2.Text)
+                    .TotalAmount = ToDecimal(txtField2.Text)
                     .ChangedDate = Now
                 End With
                 db.SubmitChanges()
