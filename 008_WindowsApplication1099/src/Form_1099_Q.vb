@@ -37,7 +37,7 @@ Friend Class Form_1099_Q
                 ' Only boxes "1", "2" and "3" yield an amount; any other box stores 0.
                 .VendorBoxAmount = GetBoxAmount()
                 ' The total always comes from field 1, whatever box is chosen.
-                .TotalAmount = Val(txtField1.Text)
+                .TotalAmount = ToDecimal(txtField1.Text)
                 .CreateDate = Now()
 
                 dbContext.Main_1099.InsertOnSubmit(newMain_1099)
@@ -53,7 +53,7 @@ Friend Class Form_1099_Q
 
     ''' <summary>
     ''' Returns the amount of the text box matching the selected box number, or 0 for any other box.
-    ''' Val gives 0 for empty text.
+    ''' ToDecimal gives 0 for empty text.
     ''' </summary>
     Private Function GetBoxAmount() As Decimal
         Dim ValueGet As Decimal = 0
@@ -61,11 +61,11 @@ Friend Class Form_1099_Q
 
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                ValueGet = Val(txtField1.Text)
+                ValueGet = ToDecimal(txtField1.Text)
             Case "2"
-                ValueGet = Val(txtField2.Text)
+                ValueGet = ToDecimal(txtField2.Text)
             Case "3"
-                ValueGet = Val(txtField3.Text)
+                ValueGet = ToDecimal(txtField3.Text)
         End Select
 
         Return ValueGet
@@ -99,7 +99,7 @@ Friend Class Form_1099_Q
                     '------------------------------------------------------------------
                     .FederalAmount = 0
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text)
                     .ChangedDate = Now()
                 End With
                 dbContext.SubmitChanges()
