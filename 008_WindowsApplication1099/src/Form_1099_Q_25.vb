@@ -42,7 +42,7 @@ Friend Class Form_1099_Q_25
             With tmpMain
                 .VendorBoxAmount = GetBoxAmount()
                 ' The total always comes from the first amount, whatever box is chosen.
-                .TotalAmount = Val(txtField1.Text)
+                .TotalAmount = ToDecimal(txtField1.Text)
                 .CreateDate = Now
             End With
 
@@ -64,20 +64,20 @@ Friend Class Form_1099_Q_25
 
         Dim returnAmoumt As Decimal = 0
 
-        ' Only F, G and H pick an amount; any other letter yields 0. Val reads the leading number,
-        ' so "12.50" gives 12.5 and an empty box gives 0.
+        ' Only F, G and H pick an amount; any other letter yields 0. ToDecimal reads the text in
+        ' the current culture, so "12.50" gives 12.5 and an empty box gives 0.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
 
             Case "F"
-                returnAmoumt = Val(txtField1.Text)
+                returnAmoumt = ToDecimal(txtField1.Text)
 
 
             Case "G"
-                returnAmoumt = Val(txtField2.Text)
+                returnAmoumt = ToDecimal(txtField2.Text)
 
 
             Case "H"
-                returnAmoumt = Val(txtField3.Text)
+                returnAmoumt = ToDecimal(txtField3.Text)
 
 
         End Select
@@ -119,7 +119,7 @@ Friend Class Form_1099_Q_25
 
                     .FederalAmount = 0
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text)
                     .ChangedDate = Now
                 End With
 
