@@ -58,11 +58,11 @@ Partial Class Form_1099_R_26
             newEntries.Field32 = String.Format("{0}", txtField7d.Text)
             ' Set only on insert. UpdateInfo leaves this column as it is.
             newEntries.Payroll = False
-            ' Val reads the leading number and gives 0 for empty text. For example, "1234.50"
-            ' gives 1234.5 and "" gives 0.
-            newEntries.FederalAmount = Val(txtField4.Text)
+            ' ToDecimal reads the text in the current culture and gives 0 for empty text. For
+            ' example, "1234.50" gives 1234.5 and "" gives 0.
+            newEntries.FederalAmount = ToDecimal(txtField4.Text)
             newEntries.VendorBoxAmount = GetBoxAmount()
-            newEntries.TotalAmount = Val(txtField1.Text)
+            newEntries.TotalAmount = ToDecimal(txtField1.Text)
             newEntries.CreateDate = Now
             mcontext.Main_1099.InsertOnSubmit(newEntries)
             mcontext.SubmitChanges()
@@ -81,23 +81,23 @@ Partial Class Form_1099_R_26
         ' reports it.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                GetBoxAmount = Val(txtField1.Text)
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "2A"
-                GetBoxAmount = Val(txtField2a.Text)
+                GetBoxAmount = ToDecimal(txtField2a.Text)
             Case "3"
-                GetBoxAmount = Val(txtField3.Text)
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "4"
-                GetBoxAmount = Val(txtField4.Text)
+                GetBoxAmount = ToDecimal(txtField4.Text)
             Case "5"
-                GetBoxAmount = Val(txtField5.Text)
+                GetBoxAmount = ToDecimal(txtField5.Text)
             Case "6"
-                GetBoxAmount = Val(txtField6.Text)
+                GetBoxAmount = ToDecimal(txtField6.Text)
             Case "8"
-                GetBoxAmount = Val(txtField8.Text)
+                GetBoxAmount = ToDecimal(txtField8.Text)
             Case "9B"
-                GetBoxAmount = Val(txtField9b.Text)
+                GetBoxAmount = ToDecimal(txtField9b.Text)
             Case "10"
-                GetBoxAmount = Val(txtField10.Text)
+                GetBoxAmount = ToDecimal(txtField10.Text)
         End Select
     End Function
     ''' <summary>
@@ -151,9 +151,9 @@ Partial Class Form_1099_R_26
                     .Field30 = String.Format("{0}", txtFieldDateOfPayment.Text)
                     .Field31 = IIf(CheckBox5.Checked = True, "X", "")
                     .Field32 = String.Format("{0}", txtField7d.Text)
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text)
                     .ChangedDate = Now
                 End With
                 mcontext.SubmitChanges()
