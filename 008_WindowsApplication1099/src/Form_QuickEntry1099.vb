@@ -88,8 +88,8 @@ Friend Class Form_QuickEntry1099
             If blnFlag = False Then
                 DeleteInfo()
             End If
-            ' Val reads up to the first character it cannot parse.
-            AddQuickEntry1099(g_MyVendorID, cmb1099Form.SelectedItem.ToString, cmbBoxNumber.SelectedItem.ToString.ToUpper, CType(Val(txtAmount.Text), Decimal))
+            ' ToDecimal reads the amount in the current culture, as Leave formats it.
+            AddQuickEntry1099(g_MyVendorID, cmb1099Form.SelectedItem.ToString, cmbBoxNumber.SelectedItem.ToString.ToUpper, ToDecimal(txtAmount.Text))
             blnFlag = False
             txtAmount.Text = String.Empty
 
