@@ -85,6 +85,7 @@ Friend Class Form_1099_Q
             '-------------------------------------------------------
             If Nothing IsNot getMain_1099 Then
                 With getMain_1099
+                    .BoxNumber = cmbBoxNumber.SelectedItem.ToString.ToUpper
                     .Void = IIf(Me.chkVoid.Checked = True, 1, 0)
                     .Corrected = IIf(Me.chkCorrected.Checked = True, 1, 0)
                     .Field1 = txtField1.Text
