@@ -176,7 +176,11 @@ Friend Class Form_1099_Q
             g_blnAddNewInformation = False
         Catch ex As Exception
             ' Any failure while loading, including company or vendor lookup, lands here and leaves
-            ' the flag unchanged.
+            ' the flag unchanged. An entry opened for editing that fails to load is reported.
+            If g_blnAddNewInformation = False Then
+                MsgBox("Error retrieving 1099 info: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub 'RetrieveInfomation
