@@ -214,6 +214,10 @@ Friend Class Form_1099_Q_25
 
         Catch ex As Exception
 
+            If g_blnAddNewInformation = False Then
+                MsgBox("Retrieve 1099 information has a problem. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
 
 
