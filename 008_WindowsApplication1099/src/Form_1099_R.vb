@@ -240,6 +240,10 @@ Partial Friend Class Form_1099_R
             ' Reached when no stored entry matches, because First throws on an empty result, or
             ' when a lookup fails. The flag stays set, so Accept adds a new record. The box list
             ' must already be filled, or this line throws as well.
+            If g_blnAddNewInformation = False Then
+                MsgBox("Retrieve 1099 Information Error:" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub
