@@ -130,6 +130,10 @@ Friend Class Form_1099_S
         Catch ex As Exception
             ' First throws when no row has the key, as for a new entry, so this path selects the
             ' first box number and leaves g_blnAddNewInformation as it was.
+            If g_blnAddNewInformation = False Then
+                MsgBox("Retrieving unsuccessful. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
 
