@@ -220,6 +220,10 @@ Partial Friend Class Form_1099_S_26
             g_blnAddNewInformation = False
 
         Catch ex As Exception
+            If g_blnAddNewInformation = False Then
+                MsgBox("Retrieving 1099 information failed. " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             Me.cmbBoxNumber.SelectedIndex = 0
         End Try
 
