@@ -14,7 +14,7 @@ Friend Class Form_Print1099
     ''' Renaming an entry changes which routine or adjustment runs.
     ''' </summary>
     Private list1099CopyList1 = New List(Of String) From {"Payer Copy", "Recipient, Federal Copy", "For Recipient"}
-    Private list1099CopyList2 = New List(Of String) From {"Payer Copy Corrected", "Recipient, Federal Copy Corrected", "Subsitute Copy Corrected", "For Recipient Corrected", "For Recipient Corrected"}
+    Private list1099CopyList2 = New List(Of String) From {"Payer Copy Corrected", "Recipient, Federal Copy Corrected", "Subsitute Copy Corrected", "For Recipient Corrected", "For Recipient State Copy Corrected"}
     Private list1099CopyList3 = New List(Of String) From {"Payer Copy", "Recipient, Federal Copy", "Subsitute Copy", "For Recipient", "Copy For Recipient Filed With Employer's State Tax Return", "Copy For State Taxing Authority"}
     Private list1099CopyList4 = New List(Of String) From {"Payer Copy", "Recipient, Federal Copy", "For Recipient", "For State Copy (optional)"}
     Dim list1099CopyList5 = New List(Of String) From {"Form 1099-R", "Copy for Participant Copy"}
@@ -161,6 +161,10 @@ Friend Class Form_Print1099
                     My.Computer.FileSystem.DeleteFile(filename)
                 End If
                 C1PdfDocument1.Clear()
+                For Each d As IDisposable In m_PrintResources
+                    If d IsNot Nothing Then d.Dispose()
+                Next
+                m_PrintResources.Clear()
             End Try
 
         End If
@@ -369,7 +373,7 @@ Friend Class Form_Print1099
             Call C1FlexGrid1.AutoSizeCols()
 
         Catch ex As Exception
-
+            MsgBox("Failed... because " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
         End Try
 
     End Sub
@@ -387,7 +391,7 @@ Friend Class Form_Print1099
     ''' KeyPreview lets the form see Enter from any control. Enter is turned into Tab to move focus.
     ''' </summary>
     Private Sub Print_1099_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not cmb1099Form.Focused Then
             SendKeys.Send("{TAB}") ' Const (for use as tab)
         End If
     End Sub
