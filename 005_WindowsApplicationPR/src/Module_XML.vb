@@ -149,7 +149,7 @@ Module Module_XML
         strSource = System.AppDomain.CurrentDomain.BaseDirectory
 
         If File.Exists(strSource & "AdobeReaderSetup.xml") Then
-            Dim oXmlReader As XmlTextReader = New XmlTextReader(strSource & "AdobeReaderSetup.xml")
+            Using oXmlReader As XmlTextReader = New XmlTextReader(strSource & "AdobeReaderSetup.xml")
             ' Setting XmlResolver to Nothing stops the reader from fetching external DTDs or
             ' entities.
             oXmlReader.XmlResolver = Nothing
@@ -164,7 +164,7 @@ Module Module_XML
                         End If
                 End Select
             End While
-            oXmlReader.Close()
+            End Using
         End If
     End Sub
 
