@@ -73,6 +73,7 @@ Partial Module Module_1099
             ' The built-in viewer is shown modally, and its result is not used.
             If _myPdfView.ShowDialog() = DialogResult.OK Then
             End If
+            _myPdfView.Dispose()
         End If
     End Sub
 #End Region
