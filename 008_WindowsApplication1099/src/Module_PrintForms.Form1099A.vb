@@ -82,11 +82,11 @@ Partial Module Module_PrintForms
                 ' unchecked rows are skipped.
                 If Not (C1FlexGrid1.Rows(i).Visible AndAlso C1FlexGrid1(i, 2)) Then Continue For
                 d1099Id = C1FlexGrid1(i, 1)
-                Dim file1099 As Object = (From p In dbWzrd.Main_1099 Where p.Id.Equals(d1099Id)).First
+                Dim file1099 As Object = (From p In dbWzrd.Main_1099 Where p.Id.Equals(d1099Id)).FirstOrDefault
 
                 If Not file1099 Is Nothing Then
                     Dim y2 As String = file1099.VendorID.ToString()
-                    objVendor = (From p In dbWzrd.Main_Vendors Where p.Id.Equals(y2)).First() 'index primary key...
+                    objVendor = (From p In dbWzrd.Main_Vendors Where p.Id.Equals(y2)).FirstOrDefault() 'index primary key...
                     If Not objVendor Is Nothing Then
                         ' The page break happens just before drawing the next copy, so no trailing
                         ' blank page is added after the last record.
