@@ -124,7 +124,7 @@ Partial Module Module_PrintForms
                 If Not (CBool(C1FlexGrid1.Rows(i).Visible) AndAlso CBool(C1FlexGrid1(i, 2))) Then Continue For
                 PayerID = C1FlexGrid1(i, 1)
                 Dim qsPayerInfo As Object = (From p1099 In dbOrg.Main_1099
-                                  Where p1099.Id = PayerID).First
+                                  Where p1099.Id = PayerID).FirstOrDefault
                 If Not qsPayerInfo Is Nothing Then
 
                     ' The vendor lookup compares the vendor Id as a string.
@@ -132,16 +132,16 @@ Partial Module Module_PrintForms
 
                     Dim qsVendorInfo = (From pv In dbOrg.Main_Vendors
                                         Where pv.Id.Equals(vendorKey)
-                                       ).First
+                                       ).FirstOrDefault
                     If Not qsVendorInfo Is Nothing Then
                         ' The page break waits until a third form is about to be drawn, so the
-                        ' last page never ends up empty. Every new page except a Blank one gets
-                        ' the background redrawn.
+                        ' last page never ends up empty. Every new page gets the background
+                        ' redrawn when one was loaded.
                         If rowCounter = maxRowCounter Then
                             rowCounter = 0
                             C1PdfDocument1.NewPage()
                             r = New RectangleF(x, y, 1000, 25)
-                            If g_My1099Copy <> "Blank" Then
+                            If img IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                             End If
                         End If
