@@ -113,9 +113,8 @@ Partial Module Module_PrintForms
                             offSet = 0
                             C1PdfDocument1.NewPage()
                             Rec = New RectangleF(x, y, 1000, 25)
-                            ' Each new page gets the form image again, except when the copy is
-                            ' Copy 1.
-                            If Utility.g_My1099Copy <> "Form 1099-DIV     Copy 1" Then
+                            ' Each new page gets the form image again, when the copy has one.
+                            If bmp IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
                             End If
                         End If
