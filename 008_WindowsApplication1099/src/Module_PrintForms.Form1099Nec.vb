@@ -79,7 +79,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.NewPage()
 
                             ResultRect = New RectangleF(x, y, 1000, 25)
-                            If g_My1099Copy <> "B" Then
+                            If Not (myImage Is Nothing) Then
                                 C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
                             End If
                         End If
