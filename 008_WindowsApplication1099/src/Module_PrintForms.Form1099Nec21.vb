@@ -91,7 +91,7 @@ Partial Module Module_PrintForms
             stringFormat.LineAlignment = StringAlignment.Center
             stringFormat.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
             MyRect = New RectangleF(x, y, 1000, 25)
 
@@ -314,6 +314,7 @@ Partial Module Module_PrintForms
                     en += 1
                 End If
             Next
+            End Using
 
 
         Catch ex As Exception
