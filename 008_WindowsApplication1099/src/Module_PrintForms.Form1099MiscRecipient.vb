@@ -41,7 +41,7 @@ Partial Module Module_PrintForms
             ' keeps the text left-aligned at X.
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near
-            Dim DBC1099 As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using DBC1099 As New MyDatabaseContext(Utility.g_strConnectionString)
 
             ' The wide box keeps values on a single line instead of wrapping.
             Dim rectTitle As New RectangleF(x, y, 1000, 25)
@@ -454,6 +454,7 @@ Partial Module Module_PrintForms
                     i += 1
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Any error ends the loop, and the ticked vendors not yet reached are not printed.
             MsgBox("Error: " + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
