@@ -78,6 +78,8 @@ Partial Module Module_PrintForms
         Dim Rec As System.Drawing.RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As System.Drawing.StringFormat = New System.Drawing.StringFormat()
         Dim clsSecurity As New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {textFont, bmp})
         Try
             Dim recordId As Long
 
@@ -86,7 +88,7 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
 
             ' The 1000-point width keeps each value on one line; later steps only move X and Y.
             Rec = New RectangleF(x, y, 1000, 25)
@@ -98,12 +100,12 @@ Partial Module Module_PrintForms
                 ' and its column 2 value is true. Column 1 holds the Main_1099 Id.
                 If Not (C1FlexGrid1.Rows(I).Visible AndAlso C1FlexGrid1(I, 2)) Then Continue For
                 recordId = C1FlexGrid1(I, 1)
-                ' First throws when no Main_1099 row has this Id, and so does First for the vendor
-                ' below; the Catch then ends the whole loop, so checked rows after it get no form.
-                Dim mainRecord As Object = (From V As Main_1099 In db.Main_1099 Where V.Id.Equals(recordId)).First
+                ' FirstOrDefault gives Nothing when no Main_1099 row has this Id, and so does the vendor
+                ' lookup below; that row is then skipped and the checked rows after it still print.
+                Dim mainRecord As Object = (From V As Main_1099 In db.Main_1099 Where V.Id.Equals(recordId)).FirstOrDefault
                 If mainRecord IsNot Nothing Then
                     Dim vendorId As String = mainRecord.VendorID.ToString
-                    Dim vendorName = (From V As Main_Vendors In db.Main_Vendors Where V.Id.Equals(vendorId)).First
+                    Dim vendorName = (From V As Main_Vendors In db.Main_Vendors Where V.Id.Equals(vendorId)).FirstOrDefault
                     If vendorName IsNot Nothing Then
 
                         ' offSet is the slot on the current page, 0 or 1. The page break happens
@@ -330,6 +332,7 @@ Partial Module Module_PrintForms
                     offSet += 1
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Any exception stops printing at the current row; forms already drawn stay in the
             ' document and the user only sees this message.
