@@ -52,11 +52,13 @@ Partial Module Module_PrintForms
         Dim stringFormat As New StringFormat
         Dim MSM As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {normalFont, myImage})
         Try
             Dim ROW_ID As Long
             stringFormat.LineAlignment = StringAlignment.Center
             stringFormat.Alignment = StringAlignment.Near
-            Dim db = New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
             ' Text is centred vertically in a 25-point band, so each Y below marks the middle of
             ' its line minus 12.5.
@@ -67,10 +69,10 @@ Partial Module Module_PrintForms
                 ' Column 2 holds the tick mark, and column 1 holds the Main_1099 Id.
                 If (CBool(C1FlexGrid1.Rows(i).Visible) = False OrElse CBool(C1FlexGrid1(i, 2)) = False) Then Continue For
                 ROW_ID = C1FlexGrid1(i, 1)
-                Dim fData As Object = db.Main_1099.Where(Function(p) p.Id.Equals(ROW_ID)).First
+                Dim fData As Object = db.Main_1099.Where(Function(p) p.Id.Equals(ROW_ID)).FirstOrDefault
                 If Not (fData Is Nothing) Then 'Found a match
                     Dim VendorId As String = fData.VendorId.ToString()
-                    Dim data = db.Main_Vendors.Where(Function(d) d.Id.Equals(VendorId)).First
+                    Dim data = db.Main_Vendors.Where(Function(d) d.Id.Equals(VendorId)).FirstOrDefault
                     If Not (data Is Nothing) Then
                         ' The page break is checked before drawing, so a new page starts only when
                         ' a third form actually follows. No blank page is left at the end.
@@ -206,6 +208,7 @@ Partial Module Module_PrintForms
                     ROWindColumnsPerPage += 1
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' The message box uses g_MSGText as its title, and only the exception text is shown.
             MsgBox(vbNewLine & ex.Message, MsgBoxStyle.DefaultButton1 + MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, g_MSGText)
