@@ -81,12 +81,14 @@ Partial Module Module_PrintForms
 
         MainSecurityLibrary = New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {f10, f10s, im_blk_a})
         Try
             my_format.LineAlignment = StringAlignment.Center
             my_format.Alignment = StringAlignment.Near
 
             ' open the connection to the database
-            Dim ctx As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using ctx As New MyDatabaseContext(Utility.g_strConnectionString)
             Dim obj As Object
 
             ' Each field is a 1000 x 25 band. Because LineAlignment is Center, text is centred
@@ -106,14 +108,14 @@ Partial Module Module_PrintForms
 
                 go = CLng(C1FlexGrid1(C1Row01, 1))
 
-                ' First throws when no Main_1099 row matches. The Catch below then stops the whole
-                ' run, and forms already drawn stay in the document.
-                obj = (From cc In ctx.Main_1099 Where cc.Id.Equals(go)).First
+                ' FirstOrDefault gives Nothing when no Main_1099 row matches, so the row is skipped
+                ' and the later rows still print.
+                obj = (From cc In ctx.Main_1099 Where cc.Id.Equals(go)).FirstOrDefault
 
                 If Not obj Is Nothing Then
                     Dim id As String = obj.VendorID.ToString
 
-                    Dim cfl_vendor = (From fa In ctx.Main_Vendors Where fa.Id.Equals(id)).First
+                    Dim cfl_vendor = (From fa In ctx.Main_Vendors Where fa.Id.Equals(id)).FirstOrDefault
 
                     If Not cfl_vendor Is Nothing Then
 
@@ -276,6 +278,7 @@ Partial Module Module_PrintForms
 
 
             Next
+            End Using
 
 
         Catch ex As Exception
