@@ -77,11 +77,13 @@ Partial Module Module_PrintForms
 
         Dim main_sec2 As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {g_font1, g_font1_small, g_improved_image})
         Try
             style.LineAlignment = StringAlignment.Center
             style.Alignment = StringAlignment.Near
 
-            Dim g_dbcontext As New MyDatabaseContext(g_strConnectionString)
+            Using g_dbcontext As New MyDatabaseContext(g_strConnectionString)
 
             ' The 25-unit height works with the centered LineAlignment, so each Y value below
             ' marks the top of a 25-unit band and the text sits in the middle of it.
@@ -92,14 +94,14 @@ Partial Module Module_PrintForms
                 ' rows are skipped even when checked.
                 If C1FlexGrid1.Rows(i).Visible AndAlso CBool(C1FlexGrid1(i, 2)) Then
                     intrust_id = C1FlexGrid1(i, 1)
-                    ' First throws when no record matches. The Catch below then stops all
-                    ' remaining rows, and the pages already drawn stay in the document.
+                    ' FirstOrDefault gives Nothing when no record matches, so the row is skipped
+                    ' and the remaining rows still print.
                     Dim obj As Object = (From q In g_dbcontext.Main_1099
-                    Where q.Id.Equals(intrust_id)).First
+                    Where q.Id.Equals(intrust_id)).FirstOrDefault
                     If Not obj Is Nothing Then
                         Dim vendor_key As String = obj.VendorID.ToString
                         Dim v_obj As Main_Vendors = (From q In g_dbcontext.Main_Vendors
-                        Where q.Id.Equals(vendor_key)).First
+                        Where q.Id.Equals(vendor_key)).FirstOrDefault
                         If Not v_obj Is Nothing Then
                             ' g_intrust_id counts the forms placed on the current page. When the
                             ' page is full, a new page is started and its background is drawn
@@ -285,6 +287,7 @@ Partial Module Module_PrintForms
                     End If
                 End If
             Next i
+            End Using
         Catch ex As Exception
             ' The message uses g_MSGText as its title.
             MsgBox(Fonts.GetString(35954) + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
