@@ -86,6 +86,8 @@ Partial Module Module_PrintForms
         Dim stringFormat As New StringFormat()
         Dim oMainSecurityManager As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {myFont, my_image})
         Try
             Dim current_id As Long
             stringFormat.LineAlignment = StringAlignment.Center
@@ -104,13 +106,13 @@ Partial Module Module_PrintForms
                 If C1FlexGrid1.Rows(nvr1).Visible = False OrElse _
                    CBool(C1FlexGrid1(nvr1, 2)) = False Then Continue For
                 current_id = CLng(C1FlexGrid1(nvr1, 1))
-                ' First() throws when no row matches, so a missing record reaches the Catch below
-                ' and ends the loop for every later row.
-                Dim oRecord_1099 As Object = (From [oR] In db.Main_1099 Where [oR].Id.Equals(current_id) Select [oR]).First()
+                ' FirstOrDefault() gives Nothing when no row matches, so a missing record is skipped
+                ' and the later rows still print.
+                Dim oRecord_1099 As Object = (From [oR] In db.Main_1099 Where [oR].Id.Equals(current_id) Select [oR]).FirstOrDefault()
 
                 If oRecord_1099 IsNot Nothing Then
                     Dim vendor_key As String = oRecord_1099.VendorID.ToString()
-                    Dim oRecord_Vendor = (From [oR] In db.Main_Vendors Where [oR].Id.Equals(vendor_key) Select [oR]).First()
+                    Dim oRecord_Vendor = (From [oR] In db.Main_Vendors Where [oR].Id.Equals(vendor_key) Select [oR]).FirstOrDefault()
 
                     If oRecord_Vendor IsNot Nothing Then
                         ' The page break comes before drawing, so no empty page is left at the
