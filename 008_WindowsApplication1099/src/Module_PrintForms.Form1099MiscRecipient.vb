@@ -34,6 +34,8 @@ Partial Module Module_PrintForms
         Dim fmt As New StringFormat()
         Dim objDAL As New MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {normFont, img})
         Try
             Dim strSelectFilter As String = ""
             ' Each field sits in a 25-point-high box with its text centred vertically. A Y value
@@ -51,12 +53,12 @@ Partial Module Module_PrintForms
                 ' holds the Main_1099 key.
                 If Not (C1FlexGrid1.Rows(j).Visible AndAlso C1FlexGrid1(j, 2)) Then Continue For
                 Main_1099_Key = C1FlexGrid1(j, 1)
-                ' First throws when no record matches. The Catch below then shows the message and
-                ' stops the whole run, and the pages already drawn stay in the document.
-                Dim obj As Object = DBC1099.Main_1099.Where(Function(M) M.Id.Equals(Main_1099_Key)).First
+                ' FirstOrDefault gives Nothing when no record matches, so the row is skipped and
+                ' the later ticked rows still print.
+                Dim obj As Object = DBC1099.Main_1099.Where(Function(M) M.Id.Equals(Main_1099_Key)).FirstOrDefault
                 If obj IsNot Nothing Then
                     Dim strVendorId As String = obj.VendorID.ToString
-                    Dim objVendor As Main_Vendors = DBC1099.Main_Vendors.Where(Function(M) M.Id.Equals(strVendorId)).First
+                    Dim objVendor As Main_Vendors = DBC1099.Main_Vendors.Where(Function(M) M.Id.Equals(strVendorId)).FirstOrDefault
                     If objVendor IsNot Nothing Then
                         ' i counts vendors on the current page. Reaching iTotalVendor starts a new
                         ' page with a fresh form image and resets the text box.
