@@ -65,6 +65,8 @@ Partial Module Module_PrintForms
         sf = New StringFormat
         objDB = New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {ff, img})
         Try
             Dim d1099Id As Long
 
@@ -72,7 +74,7 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim dbWzrd As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
+            Using dbWzrd As New MyDatabaseContext(g_strConnectionString)
 
             rectf = New RectangleF(x, y, 1000, 25)
 
@@ -207,6 +209,7 @@ Partial Module Module_PrintForms
                     rowCount = rowCount + 1
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             ' An error stops the remaining rows. Copies already drawn stay in the document.
