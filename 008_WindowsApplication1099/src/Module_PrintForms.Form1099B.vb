@@ -113,7 +113,7 @@ Partial Module Module_PrintForms
 
             stf.LineAlignment = StringAlignment.Center
             stf.Alignment = StringAlignment.Near
-            Dim dbOrg As New MyDatabaseContext(g_strConnectionString)
+            Using dbOrg As New MyDatabaseContext(g_strConnectionString)
             r = New RectangleF(x, y, 1000, 25)
             Dim PayerID As Long = 0
             ' Starts after the fixed header rows. Column 1 holds the payer Id and column 2 holds
@@ -360,6 +360,7 @@ Partial Module Module_PrintForms
 
 
             Next
+            End Using
         Catch ex As Exception
                 MsgBox("Error in printing 1099 B file: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try
