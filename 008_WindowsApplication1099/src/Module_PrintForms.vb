@@ -87,7 +87,7 @@ Partial Module Module_PrintForms
             sf_center.Alignment = StringAlignment.Near
 
 
-            Dim db = New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             rectF1 = New System.Drawing.RectangleF(x, y, 1000, 25)
 
             iid = 0
@@ -97,14 +97,14 @@ Partial Module Module_PrintForms
                 If C1FlexGrid1.Rows(i).Visible AndAlso C1FlexGrid1.Item(i, 2) Then
                     iid = C1FlexGrid1.Item(i, 1)
 
-                    ' First throws when no record matches. The catch below then ends the whole
-                    ' run, so later rows are not printed.
-                    Dim maindata As Object = db.Main_1099.Where(Function(t) t.Id.Equals(iid)).First()
+                    ' FirstOrDefault gives Nothing when no record matches, so the row is skipped
+                    ' and later rows still print.
+                    Dim maindata As Object = db.Main_1099.Where(Function(t) t.Id.Equals(iid)).FirstOrDefault()
 
                     If maindata IsNot Nothing Then
 
                         Dim vendid = maindata.VendorID.ToString()
-                        Dim vendordata = db.Main_Vendors.Where(Function(t) t.Id.Equals(vendid)).First()
+                        Dim vendordata = db.Main_Vendors.Where(Function(t) t.Id.Equals(vendid)).FirstOrDefault()
 
                         If vendordata IsNot Nothing Then
 
@@ -286,6 +286,7 @@ Partial Module Module_PrintForms
                     End If 'maindata IsNot Nothing
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             ' Any failure stops the remaining forms. Pages already drawn stay in the document.
