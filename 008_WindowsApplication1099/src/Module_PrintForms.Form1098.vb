@@ -58,7 +58,7 @@ Partial Module Module_PrintForms
             sFormat.LineAlignment = StringAlignment.Center
             sFormat.Alignment = StringAlignment.Near
 
-            Dim c1_context As New MyDatabaseContext(g_strConnectionString)
+            Using c1_context As New MyDatabaseContext(g_strConnectionString)
             ' go to start location of the first field
             l_rect = New RectangleF(x, y, 1000, 25)
 
@@ -73,15 +73,15 @@ Partial Module Module_PrintForms
 
                 l_id = CLng(C1FlexGrid1(l_index, 1))
 
-                ' First throws when no record matches. The Catch below then ends the whole run,
-                ' and forms already drawn stay in the document.
-                Dim l_result_main As Object = (From c In c1_context.Main_1099 Where c.Id.Equals(l_id)).First
+                ' FirstOrDefault gives Nothing when no record matches, so the row is skipped
+                ' and later rows still print.
+                Dim l_result_main As Object = (From c In c1_context.Main_1099 Where c.Id.Equals(l_id)).FirstOrDefault
 
                 If l_result_main IsNot Nothing Then
 
                     Dim l_vendorId As String = l_result_main.VendorID.ToString
 
-                    Dim l_result_vendors As Main_Vendors = (From c In c1_context.Main_Vendors Where c.Id.Equals(l_vendorId)).First
+                    Dim l_result_vendors As Main_Vendors = (From c In c1_context.Main_Vendors Where c.Id.Equals(l_vendorId)).FirstOrDefault
 
                     If l_result_vendors IsNot Nothing Then
 
@@ -209,6 +209,7 @@ Partial Module Module_PrintForms
                     l_int += 1
                 End If
             Next l_index
+            End Using
         Catch exp As Exception
             ' Any failure shows a message and stops the loop. Pages already drawn are not removed.
             MsgBox("Error occurred while building the form: " & exp.Message, vbExclamation Or vbOKOnly, g_MSGText)
