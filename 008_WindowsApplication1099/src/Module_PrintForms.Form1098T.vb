@@ -73,7 +73,7 @@ Partial Module Module_PrintForms
                 .Alignment = StringAlignment.Near
             End With
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             Dim strText As String = ""
 
             rc = New RectangleF(x, y, 1000, 25)
@@ -86,14 +86,14 @@ Partial Module Module_PrintForms
                 If Not (C1FlexGrid1.Rows(row).Visible AndAlso C1FlexGrid1(row, 2)) Then Continue For
                 recordId = C1FlexGrid1(row, 1)
                 'id fields
-                record1099 = (From itm In db.Main_1099 Where itm.Id.Equals(recordId) Select itm).First()
+                record1099 = (From itm In db.Main_1099 Where itm.Id.Equals(recordId) Select itm).FirstOrDefault()
                 If Not record1099 Is Nothing Then
 
                     Dim recordIdText As String = record1099.VendorID.ToString
 
-                    ' The vendor is looked up by the record's VendorID as text. First throws the
-                    ' same way when none matches.
-                    Dim vendor = (From itm In db.Main_Vendors Where itm.Id.Equals(recordIdText) Select itm).First()
+                    ' The vendor is looked up by the record's VendorID as text. A missing one gives
+                    ' Nothing the same way.
+                    Dim vendor = (From itm In db.Main_Vendors Where itm.Id.Equals(recordIdText) Select itm).FirstOrDefault()
                     If Not vendor Is Nothing Then
                         ' The page break comes before the fourth form is drawn, so a full last
                         ' page is not followed by an empty one.
@@ -256,6 +256,7 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
 
 
         Catch err As Exception
