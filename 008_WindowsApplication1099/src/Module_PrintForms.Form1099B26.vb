@@ -69,7 +69,7 @@ Partial Module Module_PrintForms
             format1.LineAlignment = StringAlignment.Center
             format1.Alignment = StringAlignment.Near
 
-            Dim WindowsApplication1_db As New MyDatabaseContext(g_strConnectionString)
+            Using WindowsApplication1_db As New MyDatabaseContext(g_strConnectionString)
             Dim m_main_1099 As Object
             ' A width of 1000 lets a string run to the page edge instead of wrapping inside its
             ' box.
@@ -81,9 +81,9 @@ Partial Module Module_PrintForms
                 If CBool(C1FlexGrid1.Rows(i).Visible AndAlso C1FlexGrid1.Item(i, 2)) = False Then Continue For
                 ' Column 1 of the grid holds the Main_1099 Id.
                 m_Main_1099_Id = C1FlexGrid1.Item(i, 1)
-                ' First throws when no record matches. That lands in the Catch, which ends the
-                ' loop, so later rows are not drawn. Pages already drawn stay in the document.
-                m_main_1099 = WindowsApplication1_db.Main_1099.Where(Function(a) a.Id.Equals(m_Main_1099_Id)).First
+                ' FirstOrDefault gives Nothing when no record matches, so the row is skipped and
+                ' later rows are still drawn.
+                m_main_1099 = WindowsApplication1_db.Main_1099.Where(Function(a) a.Id.Equals(m_Main_1099_Id)).FirstOrDefault
 
 
                 If (Not m_main_1099 Is Nothing) Then
@@ -91,8 +91,8 @@ Partial Module Module_PrintForms
                     Dim FirstName_LastName = String.Empty
                     Dim MiddleInit = String.Empty
                     ' The vendor is found through VendorID converted to a string. As with the query
-                    ' above, a missing vendor ends the whole run through the Catch.
-                    Dim m_Main_Vendors = WindowsApplication1_db.Main_Vendors.Where(Function(a) a.Id.Equals(m_FEC_Int)).First
+                    ' above, a missing vendor gives Nothing and the row is skipped.
+                    Dim m_Main_Vendors = WindowsApplication1_db.Main_Vendors.Where(Function(a) a.Id.Equals(m_FEC_Int)).FirstOrDefault
                     If (Not m_Main_Vendors Is Nothing) Then
                         ' The page is full after two forms. The rectangle is reset and the
                         ' background redrawn, except in the no-background layout.
@@ -473,6 +473,7 @@ Partial Module Module_PrintForms
                     m_Index_for_1099_Print = m_Index_for_1099_Print + 1
                 End If
             Next i
+            End Using
         Catch ex As Exception
             ' Any failure in the loop ends this page type with a message. Forms already drawn are
             ' kept.
