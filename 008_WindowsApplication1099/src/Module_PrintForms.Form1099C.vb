@@ -64,7 +64,7 @@ Partial Module Module_PrintForms
             StringFormat1.LineAlignment = StringAlignment.Center
             StringFormat1.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
             RectangleF1 = New RectangleF(x, y, 1000, 25)
 
             Dim Main_1099_instance As Object
@@ -77,10 +77,10 @@ Partial Module Module_PrintForms
                 If C1FlexGrid1.Rows(i_row_count).Visible AndAlso C1FlexGrid1(i_row_count, 2) Then  'check if row is visible and this is where it has been issued for most recent year only
                     fkey = CLng(C1FlexGrid1(i_row_count, 1))
 
-                    Main_1099_instance = db.Main_1099.Where(Function(m) m.Id.Equals(fkey)).First()
+                    Main_1099_instance = db.Main_1099.Where(Function(m) m.Id.Equals(fkey)).FirstOrDefault()
                     If Not Main_1099_instance Is Nothing Then
                         Dim ckey As String = Main_1099_instance.VendorID.ToString
-                        Main_Vendors = db.Main_Vendors.Where(Function(d) d.Id.Equals(ckey)).First()
+                        Main_Vendors = db.Main_Vendors.Where(Function(d) d.Id.Equals(ckey)).FirstOrDefault()
                         If Not Main_Vendors Is Nothing Then
                             ' After three forms, start a new page and go back to the top slot. The
                             ' background is repeated unless this is the no-blank-form copy.
@@ -225,6 +225,7 @@ Partial Module Module_PrintForms
                     End If
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Any failure ends the whole loop. Forms already drawn stay in the document, and the
             ' remaining rows are not printed.
