@@ -91,7 +91,7 @@ Partial Module Module_PrintForms
         Try
             stringFormat.LineAlignment = StringAlignment.Center
             stringFormat.Alignment = StringAlignment.Near
-            Dim dbTest As New MyDatabaseContext(g_strConnectionString)
+            Using dbTest As New MyDatabaseContext(g_strConnectionString)
             Dim theobject_1099 As Object
             Dim thevendor_1099 As Main_Vendors
             ' The band is 1000 by 25 points and the text is centred vertically in it. Each Y below
@@ -108,12 +108,12 @@ Partial Module Module_PrintForms
                     GoTo deadend
                 End If
                 l_Main_1099_ID = CLng(C1FlexGrid1(i, 1))
-                theobject_1099 = (From row In dbTest.Main_1099 Where row.Id.Equals(l_Main_1099_ID) Select row).First
+                theobject_1099 = (From row In dbTest.Main_1099 Where row.Id.Equals(l_Main_1099_ID) Select row).FirstOrDefault
 
                 If Not theobject_1099 Is Nothing Then
                     Dim s_Main_Vendor_ID As String = theobject_1099.VendorID.ToString
 
-                    thevendor_1099 = (From row In dbTest.Main_Vendors Where row.Id.Equals(s_Main_Vendor_ID) Select row).First
+                    thevendor_1099 = (From row In dbTest.Main_Vendors Where row.Id.Equals(s_Main_Vendor_ID) Select row).FirstOrDefault
                     If Not thevendor_1099 Is Nothing Then
                         ' The page break happens just before drawing the third record rather than
                         ' after the second. This means an exact multiple of two records leaves no
@@ -302,6 +302,7 @@ Partial Module Module_PrintForms
                 End If
 deadend:
             Next
+            End Using
 
         Catch ex As Exception
 
