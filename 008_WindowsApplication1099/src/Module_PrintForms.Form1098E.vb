@@ -58,7 +58,7 @@ Partial Module Module_PrintForms
         Try
             sf1.LineAlignment = StringAlignment.Center
             sf1.Alignment = StringAlignment.Near
-            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
 
             r1 = New RectangleF(x, y, 1000, 25)
 
@@ -69,11 +69,11 @@ Partial Module Module_PrintForms
                 If Not (CBool(C1FlexGrid1.Rows(r).Visible) AndAlso CBool(C1FlexGrid1(r, 2))) Then Continue For
 
                 fx = C1FlexGrid1(r, 1)
-                Dim oRow As Object = db.Main_1099.Where(Function(a) a.Id.Equals(fx)).First
+                Dim oRow As Object = db.Main_1099.Where(Function(a) a.Id.Equals(fx)).FirstOrDefault
 
                 If Not oRow Is Nothing Then
                     Dim fy As String = oRow.VendorId.ToString
-                    Dim oVendor = db.Main_Vendors.Where(Function(a) a.Id.Equals(fy)).First
+                    Dim oVendor = db.Main_Vendors.Where(Function(a) a.Id.Equals(fy)).FirstOrDefault
 
                     If Not oVendor Is Nothing Then
                         ' The page break happens before a fourth form would be drawn. r1 is reset
@@ -83,7 +83,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.NewPage()
                             r1 = New RectangleF(x, y, 1000, 25)
 
-                            If Utility.g_My1099Copy <> "Copy A" Then _
+                            If imgFace IsNot Nothing Then _
                                C1PdfDocument1.DrawImage(imgFace, C1PdfDocument1.PageRectangle)
                         End If
 
@@ -158,6 +158,7 @@ Partial Module Module_PrintForms
                     iCount = iCount + 1
                 End If
             Next r
+            End Using
         Catch ex As Exception
             ' Any exception raised inside the loop shows this database message and stops printing
             ' the remaining rows, including drawing or decryption errors.
