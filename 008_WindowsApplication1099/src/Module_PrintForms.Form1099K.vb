@@ -103,7 +103,7 @@ Partial Module Module_PrintForms
             m_formatStringCenter.Alignment = StringAlignment.Near
 
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
             ' Each field goes into a 1000 x 25 band with vertical centering. The text is centered
             ' about 12.5 units below m_rect.Y, so every Y below is the top of a band, not a
@@ -133,9 +133,9 @@ Partial Module Module_PrintForms
                                 C1PdfDocument1.NewPage()
 
                                 m_rect = New RectangleF(x, y, 1000, 25)
-                                ' Each new page needs its own background image. Copy "C" does not
-                                ' redraw it, so only the first page carries its image.
-                                If g_My1099Copy <> "C" Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+                                ' Each new page needs its own background image, redrawn when one
+                                ' was loaded.
+                                If bmp IsNot Nothing Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
                             End If
 
                             ' m_counter is 0 or 1 here, which selects the upper or lower slot on
@@ -376,6 +376,7 @@ Partial Module Module_PrintForms
                     End If
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Any failure shows a message and ends the run. Pages and forms drawn before the
             ' failure stay in the document, and rows after the failing one are not printed.
