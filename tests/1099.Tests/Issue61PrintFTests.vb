@@ -1,0 +1,45 @@
+''' <summary>
+''' The 1099 print routines of issue #61: a ticked return whose vendor record is gone leaves its
+''' slot blank, and the returns after it still print.
+''' </summary>
+<Collection("1099")>
+Public Class Issue61PrintFTests
+    Implements IDisposable
+
+    Private ReadOnly co As New Company
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        co.Dispose()
+    End Sub
+
+    ''' <summary>The orphan return is stored first, so its row comes before Birch's in the print grid.</summary>
+    <Theory>
+    <InlineData("1099-A", 2025, "Form 1099-R")>
+    <InlineData("1099-B", 2026, "Payer Copy")>
+    <InlineData("1099-C", 2025, "Form 1099-R")>
+    <InlineData("1099-DIV", 2025, "Payer Copy")>
+    <InlineData("1099-INT", 2025, "Payer Copy")>
+    <InlineData("1099-OID", 2025, "Payer Copy")>
+    <InlineData("1099-PATR", 2025, "Form 1099-R")>
+    <InlineData("1099-SA", 2025, "Form 1099-R")>
+    <InlineData("1099-MISC", 2025, "Recipient, Federal Copy")>
+    <InlineData("1099-NEC", 2025, "Payer Copy")>
+    <InlineData("1098", 2025, "Form 1099-R")>
+    <InlineData("1098-E", 2025, "Form 1099-R")>
+    <InlineData("1098-T", 2025, "Form 1099-R")>
+    Public Sub AReturnWhoseVendorIsGone_LeavesItsSlotBlank_AndTheNextReturnPrints(ByVal type1099 As String, ByVal year As Integer, ByVal copy As String)
+        Utility.g_strYear = year
+        Module_1099.AddQuickEntry1099(999999, type1099, "1", 800D)
+        Module_1099.AddQuickEntry1099(co.AddVendor("V200", "Birch Design LLC", type1099, "1"), type1099, "1", 800D)
+        Dim print = Company.Opened(New Form_Print1099)
+        print.cmb1099Form.SelectedItem = type1099
+        print.CheckedListBox1.SetItemChecked(print.CheckedListBox1.Items.IndexOf(copy), True)
+        Dim messages As Integer = 0
+        Dim text As String = Nothing
+        Company.Answering(Sub(f)
+                              If f.GetType().Name = "MessageBoxForm" Then messages += 1 : f.Close()
+                          End Sub, Sub() text = Company.PrintedText(Sub() print.ActPrint.PerformClick()))
+        Assert.Equal(0, messages)
+        Assert.Contains("Birch Design LLC", text)
+    End Sub
+End Class
