@@ -75,7 +75,7 @@ Partial Module Module_PrintForms
                 Case 2020 + 0
                     Img = My.Resources.f1099r_d_20
             End Select
-            C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+            If Img IsNot Nothing Then C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
             need_address_string = True
         ElseIf g_My1099Copy = My1099Copy_1 Then
             Select Case g_strYear
@@ -127,7 +127,7 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
 
             rec = New RectangleF(x, y, 1000, 25)
@@ -149,12 +149,12 @@ Partial Module Module_PrintForms
 
                         ' The page break happens before drawing, so the page holds records at
                         ' RowCounter 0 and 1. Each new page gets the copy background again unless
-                        ' the copy is 2.
+                        ' the copy is 2 or has no background.
                         If RowCounter = delta Then
                             RowCounter = 0
                             C1PdfDocument1.NewPage()
                             rec = New RectangleF(x, y, 1000, 25)
-                            If g_My1099Copy <> My1099Copy_2 Then
+                            If g_My1099Copy <> My1099Copy_2 AndAlso Img IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
                             End If
                         End If
@@ -365,7 +365,7 @@ Partial Module Module_PrintForms
                 RowCounter += 1
                 End If
             Next k
-
+            End Using
 
         Catch ex As Exception
             MsgBox("PrintPDF:" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
