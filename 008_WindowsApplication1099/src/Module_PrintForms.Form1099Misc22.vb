@@ -71,7 +71,7 @@ Module Module_PrintForms
                 If Utility.g_strYear = 2025 Then
                     img = My.Resources.f1099msc_25_b
                 End If
-                C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
+                If img IsNot Nothing Then C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
 
             Case Else
                 y += YPos
@@ -118,13 +118,13 @@ Module Module_PrintForms
                     If Not U2 Is Nothing Then
 
                         ' The third form starts a new page. Each page needs its own blank form
-                        ' underneath, so the template is drawn again unless the copy is the
-                        ' "A-Original" one.
+                        ' underneath, so the template, when one was loaded, is drawn again unless
+                        ' the copy is the "A-Original" one.
                         If MaxLines = i Then
                             i = 0
                             C1PdfDocument1.NewPage()
                             oPrintRect = New RectangleF(x, y, 1000, 25)
-                            If Utility.g_My1099Copy <> "A-Original State and Federal To IRS" Then
+                            If Utility.g_My1099Copy <> "A-Original State and Federal To IRS" AndAlso img IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                             End If
                         End If
