@@ -49,7 +49,7 @@ Partial Module Module_PrintForms
             ' the name of fmtRight suggests.
             fmtRight.LineAlignment = StringAlignment.Center
             fmtRight.Alignment = StringAlignment.Near
-            Dim dbContext As New MyDatabaseContext(g_strConnectionString)
+            Using dbContext As New MyDatabaseContext(g_strConnectionString)
 
             ' Only X and Y change from here on; the 1000 by 25 size stays the same for every
             ' field.
@@ -234,6 +234,7 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
 
         Catch ex As Exception
             ' Pages drawn before the failure stay in the document, and the forms after it are not
