@@ -81,7 +81,7 @@ Partial Module Module_PrintForms
             sf.Alignment = StringAlignment.Near
 
             Const r_adj As Integer = 173
-            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
 
             ' Each band is 25 points high and the text is centred vertically, so every Y set below
             ' is the top of a band. The 1000-point width keeps single lines from wrapping.
@@ -323,7 +323,7 @@ Partial Module Module_PrintForms
                     nCount += 1
                 End If
             Next
-
+            End Using
 
         Catch ex As Exception
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15754) + ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
