@@ -86,13 +86,15 @@ Module Module_PrintForms
         Dim strFormat As New StringFormat
         Dim o_MainSecurityManager As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {myFont, img})
         Try
             Dim ml_1099_id As Long
 
             strFormat.LineAlignment = StringAlignment.Center
             strFormat.Alignment = StringAlignment.Near
 
-            Dim DB As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using DB As New MyDatabaseContext(Utility.g_strConnectionString)
 
             ' The rectangle is 25 high and text is centered in it vertically, so Y is the top of a
             ' band and not the text baseline.
@@ -114,7 +116,7 @@ Module Module_PrintForms
                     Dim ml_Vendor_id As String = U1.VendorID.ToString
 
                     Dim U2 As Main_Vendors = (From a In DB.Main_Vendors
-                                              Where a.Id.Equals(ml_Vendor_id)).First
+                                              Where a.Id.Equals(ml_Vendor_id)).FirstOrDefault
                     If Not U2 Is Nothing Then
 
                         ' The third form starts a new page. Each page needs its own blank form
@@ -447,6 +449,7 @@ Module Module_PrintForms
                     i += 1
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             ' Any failure stops the remaining rows. Pages already drawn stay in the document.
