@@ -82,7 +82,7 @@ Partial Module Module_PrintForms
             ' points below r.Y.
             fmt.LineAlignment = StringAlignment.Center 'Align text to center
             fmt.Alignment = StringAlignment.Near
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             ' The width of 1000 keeps long values from wrapping onto the next field. The rectangle
             ' is rebuilt after every page break.
             r = New System.Drawing.RectangleF(x, y, 1000, 25)
@@ -111,7 +111,7 @@ Partial Module Module_PrintForms
                     Address2Name = String.Empty
 
                     'Store current Vendor information
-                    Dim vndRec As Main_Vendors = (From c In db.Main_Vendors Where c.Id.Equals(RowType)).First
+                    Dim vndRec As Main_Vendors = (From c In db.Main_Vendors Where c.Id.Equals(RowType)).FirstOrDefault
                     If (vndRec IsNot Nothing) Then
 
 
@@ -426,6 +426,7 @@ Partial Module Module_PrintForms
                 End If 'If (m1099 IsNot Nothing) Then
 
             Next
+            End Using
 
         Catch ex As Exception
             ' Pages already drawn stay in the document. Only the rest of the batch is dropped.
