@@ -48,7 +48,6 @@ Partial Module Module_PrintForms
         rect = C1PdfDocument1.PageRectangle
         Dim printPDFFormat As StringFormat = New StringFormat()
         Dim securityManager As New WELSANOR.MainSecurityManager()
-        Dim dbContext As MyDatabaseContext
         Dim obj As Object
         Dim obj2 As Main_Vendors
         Dim abc As String
@@ -59,7 +58,7 @@ Partial Module Module_PrintForms
             Dim lngId1099 As Long
             printPDFFormat.LineAlignment = StringAlignment.Center
             printPDFFormat.Alignment = StringAlignment.Near
-            dbContext = New MyDatabaseContext(g_strConnectionString)
+            Using dbContext As New MyDatabaseContext(g_strConnectionString)
             ' With LineAlignment Center, each string is centred vertically in a 25-unit band that
             ' starts at rect.Y, so the offsets place the middle of that band, not the top of the
             ' text.
@@ -83,7 +82,7 @@ Partial Module Module_PrintForms
                     abc1 = String.Empty
                     ' The vendor is looked up by the 1099 record's VendorID, converted to a
                     ' string.
-                    obj2 = dbContext.Main_Vendors.Where(Function(v) v.Id.Equals(id)).First()
+                    obj2 = dbContext.Main_Vendors.Where(Function(v) v.Id.Equals(id)).FirstOrDefault()
                     If Not obj2 Is Nothing Then
 
                         ' The page break happens before the third, fifth, and later forms are
@@ -395,6 +394,7 @@ Partial Module Module_PrintForms
                     intCounter = intCounter + 1
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Any failure is shown once with the method name, and the rest of the ticked rows are
             ' not printed.
