@@ -39,7 +39,7 @@ Partial Module Module_PrintForms
 
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
-            Dim context As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using context As New MyDatabaseContext(Utility.g_strConnectionString)
             ' sf centres text vertically, so each Y value marks the middle of a 25-unit band. The
             ' 1000-unit width keeps long text from wrapping onto the next field.
             currentRectangle1 = New RectangleF(x, y, 1000, 25)
@@ -56,7 +56,7 @@ Partial Module Module_PrintForms
                 ' The vendor key is read from VendorID and matched against Main_Vendors.Id.
                 Dim strVendorID As String = item.VendorID.ToString
 
-                Dim itemVendor As Main_Vendors = (From d In context.Main_Vendors Where d.Id.Equals(strVendorID)).First
+                Dim itemVendor As Main_Vendors = (From d In context.Main_Vendors Where d.Id.Equals(strVendorID)).FirstOrDefault
                 If itemVendor IsNot Nothing Then
 
                     ' The page break comes before drawing, so the first form shares the page whose
@@ -262,6 +262,7 @@ Partial Module Module_PrintForms
                 ' including rows whose vendor lookup gave nothing.
                 nCount = nCount + 1
             Next
+            End Using
         Catch ex As Exception
             ' Any exception stops the remaining rows. Pages already drawn stay in the document,
             ' and the message is shown with g_MSGText as the caption.
