@@ -80,14 +80,13 @@ Partial Module Module_PrintForms
         Try
             Dim data1099 As Object
             Dim vendor As Main_Vendors
-            Dim mdConnection As MyDatabaseContext
 
             ' Each field is a 25-point-high band with text centred vertically, so pagerec.Y is the
             ' top of the band, not the baseline.
             sf1.LineAlignment = StringAlignment.Center
             sf1.Alignment = StringAlignment.Near
 
-            mdConnection = New MyDatabaseContext(g_strConnectionString)
+            Using mdConnection As New MyDatabaseContext(g_strConnectionString)
 
             pagerec = New RectangleF(x, y, 1000, 25)
             Dim FlexRow_Id As Long = 0
@@ -115,7 +114,7 @@ Partial Module Module_PrintForms
                 Dim Room1 As String = String.Empty
                 Dim Room2 As String = String.Empty
 
-                vendor = mdConnection.Main_Vendors.Where(Function(p) p.Id.Equals(vendor_id)).First()
+                vendor = mdConnection.Main_Vendors.Where(Function(p) p.Id.Equals(vendor_id)).FirstOrDefault()
 
                 If vendor IsNot Nothing Then
 
@@ -318,6 +317,7 @@ Partial Module Module_PrintForms
                 printrow += 1
 
             Next
+            End Using
 
         Catch ex As Exception
             ' Any failure stops the remaining rows and shows only the message. Forms already drawn
