@@ -75,7 +75,7 @@ Partial Module Module_PrintForms
 
 
             ' One data context serves every row in the loop.
-            Dim MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
+            Using MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
 
 
             rc = New RectangleF(x, y, 1000, 25)
@@ -90,7 +90,7 @@ Partial Module Module_PrintForms
                     Dim Main_1099 As Object = MyDatabaseContext.Main_1099.Where(Function(a) a.Id.Equals(p_Id)).First()
                     If Main_1099 IsNot Nothing Then
                         Dim p_VID As String = Main_1099.VendorID.ToString()
-                        Dim Main_Vendors = MyDatabaseContext.Main_Vendors.Where(Function(a) a.Id.Equals(p_VID)).First()
+                        Dim Main_Vendors = MyDatabaseContext.Main_Vendors.Where(Function(a) a.Id.Equals(p_VID)).FirstOrDefault()
                         If Main_Vendors IsNot Nothing Then
                             ' From the second record on, cnt is 1 here. The page is closed, a new
                             ' one opened and the form image redrawn, so each payee starts on a
@@ -367,6 +367,7 @@ Partial Module Module_PrintForms
                     End If
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Any failure ends printing for all remaining rows. Pages already drawn stay in the
             ' document.
