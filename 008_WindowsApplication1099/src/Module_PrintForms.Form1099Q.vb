@@ -53,7 +53,7 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
             rc = New RectangleF(x, y, 1000, 25)
 
             id_1099 = 0
@@ -71,7 +71,7 @@ Partial Module Module_PrintForms
 
                         Dim id_Vendor As String = varClient.VendorID.ToString
 
-                        Dim varClientBilling = db.Main_Vendors.Where(Function(c) c.Id.Equals(id_Vendor)).First()
+                        Dim varClientBilling = db.Main_Vendors.Where(Function(c) c.Id.Equals(id_Vendor)).FirstOrDefault()
                         If varClientBilling IsNot Nothing Then
 
                             ' num_of_pages counts forms on the current page (0 to 2), not pages.
@@ -199,6 +199,7 @@ Partial Module Module_PrintForms
                     End If
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             MsgBox("Overflow:" + ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)
