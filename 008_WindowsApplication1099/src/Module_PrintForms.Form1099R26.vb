@@ -82,7 +82,7 @@ Partial Module Module_PrintForms
             PrintFormat.LineAlignment = StringAlignment.Center
             PrintFormat.Alignment = StringAlignment.Near
 
-            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db = New MyDatabaseContext(Utility.g_strConnectionString)
 
             PrintRectangle = New RectangleF(x, y, 1000, 25)
 
@@ -105,7 +105,7 @@ Partial Module Module_PrintForms
                     Dim strFederalID As String = String.Empty
                     Dim strRoomNo As String = String.Empty
 
-                    Dim _Vendor = db.Main_Vendors.Where(Function(p) p.Id.Equals(_Main1099.VendorID)).First
+                    Dim _Vendor = db.Main_Vendors.Where(Function(p) p.Id.Equals(_Main1099.VendorID)).FirstOrDefault
 
                     If Not _Vendor Is Nothing Then
                         ' Each page holds two records (RowCount). The third record starts a new
@@ -403,6 +403,7 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
 
         Catch ex As Exception
             MsgBox("Exception: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
