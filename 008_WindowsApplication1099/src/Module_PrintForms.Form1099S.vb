@@ -63,7 +63,7 @@ Partial Module Module_PrintForms
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near
 
-            Dim oDB As New MyDatabaseContext(g_strConnectionString)
+            Using oDB As New MyDatabaseContext(g_strConnectionString)
             Dim strSearch As String = ""
             Dim nn As Integer = 0
 
@@ -80,7 +80,7 @@ Partial Module Module_PrintForms
                 Dim objMain_1099 As Object = oDB.Main_1099.Where(Function(s) s.Id.Equals(Where_Id)).First
                 If (objMain_1099 IsNot Nothing) Then
                     Dim Where_Vendor_Id As String = objMain_1099.VendorID.ToString
-                    Dim objMain_Vendors As Main_Vendors = oDB.Main_Vendors.Where(Function(s) s.Id.Equals(Where_Vendor_Id)).First
+                    Dim objMain_Vendors As Main_Vendors = oDB.Main_Vendors.Where(Function(s) s.Id.Equals(Where_Vendor_Id)).FirstOrDefault
                     If (objMain_Vendors IsNot Nothing) Then
                         ' The fourth form starts a new page; the first page's background was drawn
                         ' before the loop.
@@ -200,6 +200,7 @@ Partial Module Module_PrintForms
                     nn += 1
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Pages drawn before the error stay in the document.
             MsgBox("Error system, (Error Message=" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
