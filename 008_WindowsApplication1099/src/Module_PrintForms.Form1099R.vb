@@ -118,6 +118,8 @@ Partial Module Module_PrintForms
         Dim rec As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
         Dim _MainSecurityManager As New WELSANOR.MainSecurityManager()
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {drawFont, Img})
         Try
 
             Dim _temp As Long
@@ -138,13 +140,13 @@ Partial Module Module_PrintForms
                 ' Nothing cell converts to False.
                 If (Not C1FlexGrid1.Rows(k).Visible) OrElse (Not CBool(C1FlexGrid1(k, 2))) Then Continue For
                 _temp = C1FlexGrid1(k, 1)
-                ' First throws when no row matches. A missing 1099 or vendor record therefore ends
-                ' the whole run through the Catch below.
+                ' First throws when no row matches. A missing 1099 record therefore ends the whole
+                ' run through the Catch below; a missing vendor only skips its row.
                 Dim result = db.Main_1099.Where(Function(obj) obj.Id.Equals(_temp)).First
                 If Not result Is Nothing Then
                     Dim _temp_2 As String
                     _temp_2 = result.VendorID.ToString()
-                    Dim mVendor As Main_Vendors = (From obj In db.Main_Vendors Where obj.Id.Equals(_temp_2)).First
+                    Dim mVendor As Main_Vendors = (From obj In db.Main_Vendors Where obj.Id.Equals(_temp_2)).FirstOrDefault
                     If mVendor IsNot Nothing Then
 
                         ' The page break happens before drawing, so the page holds records at
