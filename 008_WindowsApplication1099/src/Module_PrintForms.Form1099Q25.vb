@@ -42,6 +42,8 @@ Partial Module Module_PrintForms
 
         Dim fmtRight As StringFormat = New StringFormat()
         Dim oSecurity As New MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {fnt_arial_11, fnt_arial_09, imgBackground})
         Try
             Dim ff As Long
 
@@ -72,7 +74,7 @@ Partial Module Module_PrintForms
                 If q1 IsNot Nothing Then
                     Dim ff_Vendor As String = q1.VendorID.ToString
 
-                    Dim q As Main_Vendors = dbContext.Main_Vendors.Where(Function(p) p.Id.Equals(ff_Vendor)).First
+                    Dim q As Main_Vendors = dbContext.Main_Vendors.Where(Function(p) p.Id.Equals(ff_Vendor)).FirstOrDefault
                     If q IsNot Nothing Then
 
 
