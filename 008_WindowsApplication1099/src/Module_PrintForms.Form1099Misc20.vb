@@ -74,6 +74,8 @@ Partial Module Module_PrintForms
         Dim sf As New StringFormat
         Dim sec As New WELSANOR.MainSecurityManager()
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {printFont, img})
         Try
             Dim recordId As Long
 
@@ -107,8 +109,8 @@ Partial Module Module_PrintForms
 
                     Dim vendorId As String = fr_whs.VendorID.ToString()
 
-                    ' First throws here too if no vendor matches, with the same effect as above.
-                    Dim ven As Main_Vendors = db.Main_Vendors.Where(Function(u) u.Id.Equals(vendorId)).First()
+                    ' A vendor that no longer exists gives Nothing, and the row is skipped.
+                    Dim ven As Main_Vendors = db.Main_Vendors.Where(Function(u) u.Id.Equals(vendorId)).FirstOrDefault()
 
                     If ven IsNot Nothing Then
 
