@@ -69,7 +69,7 @@ Partial Module Module_PrintForms
                     Dim strFirstAddress As String = String.Empty
                     Dim strSecondAdress As String = String.Empty
 
-                    Dim objVendor As Main_Vendors = db.Main_Vendors.Where(Function(z) z.Id.Equals(strVendorID)).First()
+                    Dim objVendor As Main_Vendors = db.Main_Vendors.Where(Function(z) z.Id.Equals(strVendorID)).FirstOrDefault()
                     If objVendor Is Nothing = False Then
 
                         ' The new page is opened only when a fourth record actually needs a slot,
