@@ -40,10 +40,12 @@ Partial Module Module_PrintForms
         textFormat = New StringFormat()
         Dim gMainSecurity As New MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {font, g_Img})
         Try
             textFormat.LineAlignment = StringAlignment.Center
             textFormat.Alignment = StringAlignment.Near
-            Dim Db98 As New MyDatabaseContext(g_strConnectionString)
+            Using Db98 As New MyDatabaseContext(g_strConnectionString)
             ' Fields are 1000 wide and 25 high. Text is vertically centered in that band, so the Y
             ' values mark band tops.
             g_rectagle = New RectangleF(x, y, 1000, 25)
@@ -163,6 +165,7 @@ Partial Module Module_PrintForms
                 ' page stays blank.
                 g_row += 1
             Next
+            End Using
 
 
         Catch ex As Exception
