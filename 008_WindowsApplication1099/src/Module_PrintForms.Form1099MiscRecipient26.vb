@@ -26,8 +26,8 @@ Partial Module Module_PrintForms
         End If
 
         ' This background covers the first page before any row is read, so the document always has
-        ' one form page even when no row is ticked.
-        C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
+        ' one form page even when no row is ticked. A year with no image draws none.
+        If myImage IsNot Nothing Then C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
         Dim currentRectangle1 As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
 
@@ -67,7 +67,7 @@ Partial Module Module_PrintForms
                         nCount = 0
                         C1PdfDocument1.NewPage()
                         currentRectangle1 = New RectangleF(x, y, 1000, 25)
-                        C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
+                        If myImage IsNot Nothing Then C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
                     End If
                     ' These boxes are filled only for years before 2025.
                     If (Utility.g_strYear < 2025) Then
