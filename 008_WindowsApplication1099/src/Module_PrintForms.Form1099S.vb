@@ -89,7 +89,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.NewPage()
                             ' Resets rect because the previous form moved its X and Y.
                             rect = New RectangleF(x, y, (1000), 25)
-                            If g_My1099Copy <> "D" Then C1PdfDocument1.DrawImage(imgTemp, C1PdfDocument1.PageRectangle)
+                            If g_My1099Copy <> "D" AndAlso imgTemp IsNot Nothing Then C1PdfDocument1.DrawImage(imgTemp, C1PdfDocument1.PageRectangle)
                         End If
 
                         'Print Box 1
