@@ -74,6 +74,8 @@ Partial Module Module_PrintForms
         Dim fmt As StringFormat = New StringFormat()
 
         Dim SecureData As New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {myFont, imgBack})
         Try
             Dim CompanyImage As String
             Dim Address2Name As String
@@ -124,7 +126,7 @@ Partial Module Module_PrintForms
                             ' Only the first page gets its background at the top of the method, so
                             ' every new page must draw imgBack again. The copy named by resource
                             ' 24252 is left without it.
-                            If g_My1099Copy <> GetResString(24252) Then
+                            If g_My1099Copy <> GetResString(24252) AndAlso imgBack IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(imgBack, C1PdfDocument1.PageRectangle)
                             End If
                         End If
