@@ -37,13 +37,14 @@ Partial Module Module_PrintForms
         rec = C1PdfDocument1.PageRectangle
         sf = New StringFormat()
         Dim objSecurity As WELSANOR.MainSecurityManager = New WELSANOR.MainSecurityManager()
-        Dim db As MyDatabaseContext = Nothing
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {fontReport_data, fs})
         Try
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            db = New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
             ' Each field is drawn in a 1000 by 25 band. With LineAlignment Center, the text is
             ' centred vertically on the band's Y.
@@ -229,12 +230,11 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
 
         Catch ex As Exception
             ' Any failure ends the whole loop. Pages already drawn stay in the document.
             MsgBox(eHJNYN113(17676) & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
-        Finally
-            If db IsNot Nothing Then db.Dispose()
         End Try
 
     End Sub
