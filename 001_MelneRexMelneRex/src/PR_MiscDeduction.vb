@@ -128,7 +128,7 @@ Public Class PR_MiscDeduction
                     Me._IdDescription = Nothing
                     Me._IdDescription = Nothing
                 End If
-                Me.SendPropertyChanged("PR_Descriptions_")
+                Me.SendPropertyChanged("PR_Descriptions")
             End If
         End Set
     End Property
