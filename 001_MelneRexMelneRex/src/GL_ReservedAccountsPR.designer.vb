@@ -273,7 +273,7 @@ Public Class GL_ReservedAccountsPR
             If (Me.__401KExpense.Equals(value) = false) Then
                 Me.SendPropertyChanging
                 Me.__401KExpense = value
-                Me.SendPropertyChanged("401KExpense")
+                Me.SendPropertyChanged("_401KExpense")
             End If
         End Set
     End Property
