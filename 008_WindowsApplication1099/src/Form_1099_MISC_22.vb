@@ -222,6 +222,10 @@ Partial Class Form_1099_MISC_22
             ' This is reached when no entry was loaded, and it preselects the first box so
             ' GetBoxAmount and the BoxNumber save have an item to read.
             cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation = False Then
+                MsgBox("Unable to complete the operation at this time." & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
 
         End Try
 
