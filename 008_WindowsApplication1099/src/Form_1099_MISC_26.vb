@@ -147,6 +147,15 @@ Friend Class Form_1099_MISC_26
                     .Field25 = txtField13b_2.Text & ""
                     .FederalAmount = Val(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
+                    If g_strYear > 2024 Then
+                        .TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) +
+                                    Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) +
+                                    Val(txtField9.Text) + Val(txtField10.Text)
+                    Else
+                        .TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) +
+                                    Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) +
+                                    Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField14.Text)
+                    End If
                     .ChangedDate = Now
                 End With
                 db.SubmitChanges()
