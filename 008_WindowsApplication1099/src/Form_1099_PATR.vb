@@ -37,11 +37,11 @@ Friend Class Form_1099_PATR
                 .Field14 = IIf(CheckBox2.Checked, "X", "")
 
                 .Payroll = False
-                .FederalAmount = Val(txtField4.Text)
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
                 ' Only boxes 1, 2, 3 and 5 count toward the total; box 4 goes to FederalAmount
                 ' instead. Example: 100 + 20 + 0 + 5 = 125.
-                .TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) + Val(txtField5.Text)
+                .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField5.Text)
                 .CreateDate = Now   'Assign today is creation date
             End With
 
@@ -62,13 +62,13 @@ Friend Class Form_1099_PATR
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             ' Example: box "C" with txtField3 holding "250" gives 250.
             Case "A"
-                GetBoxAmount = Val(txtField1.Text)
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "B"
-                GetBoxAmount = Val(txtField2.Text)
+                GetBoxAmount = ToDecimal(txtField2.Text)
             Case "C"
-                GetBoxAmount = Val(txtField3.Text)
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "D"
-                GetBoxAmount = Val(txtField5.Text)
+                GetBoxAmount = ToDecimal(txtField5.Text)
         End Select
     End Function
     Private Sub UpdateInfo()
@@ -100,9 +100,9 @@ Friend Class Form_1099_PATR
                     .Field13 = txtField12.Text
                     .Field14 = IIf(CheckBox2.Checked, "X", "")
 
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) + Val(txtField5.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField5.Text)
                     .ChangedDate = Now  'System generate today's date
 
                 End With
