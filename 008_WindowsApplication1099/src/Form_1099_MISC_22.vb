@@ -51,14 +51,14 @@ Partial Class Form_1099_MISC_22
                 .Field22 = IIf(CheckBox3.Checked = True, "X", "")
                 .Field23 = TextBox1.Text + ""
                 .Payroll = 0
-                ' Val reads the leading number and returns 0 for an empty box, so a blank amount
+                ' ToDecimal reads the box in the current culture and returns 0 for an empty box, so a blank amount
                 ' saves as 0.
-                .FederalAmount = Val(txtField4.Text)
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
                 ' The total skips txtField4, which is saved on its own as FederalAmount, and the
                 ' Field12 to Field17 boxes. For example, txtField1 "100.00" and txtField4 "10.00"
                 ' give a TotalAmount of 100 and a FederalAmount of 10.
-                .TotalAmount = (Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) + Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) + Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField13.Text))
+                .TotalAmount = (ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) + ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField13.Text))
                 .CreateDate = Now
             End With
             OpenData.Main_1099.InsertOnSubmit(NewInfo)
@@ -75,23 +75,23 @@ Partial Class Form_1099_MISC_22
         ' not txtField4. Any other value returns 0.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                GetBoxAmount = Val(txtField1.Text)
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "2"
-                GetBoxAmount = Val(txtField2.Text)
+                GetBoxAmount = ToDecimal(txtField2.Text)
             Case "3"
-                GetBoxAmount = Val(txtField3.Text)
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "4"
-                GetBoxAmount = Val(txtField5.Text)
+                GetBoxAmount = ToDecimal(txtField5.Text)
             Case "5"
-                GetBoxAmount = Val(txtField6.Text)
+                GetBoxAmount = ToDecimal(txtField6.Text)
             Case "6"
-                GetBoxAmount = Val(txtField8.Text)
+                GetBoxAmount = ToDecimal(txtField8.Text)
             Case "7"
-                GetBoxAmount = Val(txtField9.Text)
+                GetBoxAmount = ToDecimal(txtField9.Text)
             Case "8"
-                GetBoxAmount = Val(txtField10.Text)
+                GetBoxAmount = ToDecimal(txtField10.Text)
             Case "9"
-                GetBoxAmount = Val(txtField13.Text)
+                GetBoxAmount = ToDecimal(txtField13.Text)
 
         End Select
     End Function
@@ -137,9 +137,9 @@ Partial Class Form_1099_MISC_22
                     .Field22 = IIf(CheckBox3.Checked = True, "X", "")
                     .Field23 = TextBox1.Text + ""
 
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = (Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) + Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) + Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField13.Text))
+                    .TotalAmount = (ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) + ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) + ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField13.Text))
                     .ChangedDate = Now
                 End With
                 OpenData.SubmitChanges()
