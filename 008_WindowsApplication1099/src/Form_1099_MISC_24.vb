@@ -54,31 +54,31 @@ Friend Class Form_1099_MISC_24
 
 
             ' Box 4 is kept apart in FederalAmount and is never added to TotalAmount.
-            newInformation.FederalAmount = Val(txtField4.Text)  'Box 4: Federal income tax withheld         
+            newInformation.FederalAmount = ToDecimal(txtField4.Text)  'Box 4: Federal income tax withheld         
             newInformation.VendorBoxAmount = GetBoxAmount()
             If g_strYear > 2024 Then
-                ' Val returns 0 for empty text, so blank boxes add nothing. For example, "100.00"
+                ' ToDecimal returns 0 for empty text, so blank boxes add nothing. For example, "100.00"
                 ' + "" + "50.25" gives 150.25.
-                newInformation.TotalAmount = Val(txtField1.Text) + _
-                                             Val(txtField2.Text) + _
-                                             Val(txtField3.Text) + _
-                                             Val(txtField5.Text) + _
-                                             Val(txtField6.Text) + _
-                                             Val(txtField8.Text) + _
-                                             Val(txtField9.Text) + _
-                                             Val(txtField10.Text) + _
-                                             Val(TextBox1.Text)
+                newInformation.TotalAmount = ToDecimal(txtField1.Text) + _
+                                             ToDecimal(txtField2.Text) + _
+                                             ToDecimal(txtField3.Text) + _
+                                             ToDecimal(txtField5.Text) + _
+                                             ToDecimal(txtField6.Text) + _
+                                             ToDecimal(txtField8.Text) + _
+                                             ToDecimal(txtField9.Text) + _
+                                             ToDecimal(txtField10.Text) + _
+                                             ToDecimal(TextBox1.Text)
             Else
-                newInformation.TotalAmount = Val(txtField1.Text) + _
-                                             Val(txtField2.Text) + _
-                                             Val(txtField3.Text) + _
-                                             Val(txtField5.Text) + _
-                                             Val(txtField6.Text) + _
-                                             Val(txtField8.Text) + _
-                                             Val(txtField9.Text) + _
-                                             Val(txtField10.Text) + _
-                                             Val(TextBox1.Text) + _
-                                             Val(txtField13.Text)
+                newInformation.TotalAmount = ToDecimal(txtField1.Text) + _
+                                             ToDecimal(txtField2.Text) + _
+                                             ToDecimal(txtField3.Text) + _
+                                             ToDecimal(txtField5.Text) + _
+                                             ToDecimal(txtField6.Text) + _
+                                             ToDecimal(txtField8.Text) + _
+                                             ToDecimal(txtField9.Text) + _
+                                             ToDecimal(txtField10.Text) + _
+                                             ToDecimal(TextBox1.Text) + _
+                                             ToDecimal(txtField13.Text)
             End If
 
             newInformation.CreateDate = Now()
@@ -104,23 +104,23 @@ Friend Class Form_1099_MISC_24
         Dim sBoxNumber = cmbBoxNumber.SelectedItem.ToString().ToUpper()
         Select Case sBoxNumber
             Case "1"
-                dblBoxAmount = Val(txtField1.Text)
+                dblBoxAmount = ToDecimal(txtField1.Text)
             Case "2"
-                dblBoxAmount = Val(txtField2.Text)
+                dblBoxAmount = ToDecimal(txtField2.Text)
             Case "3"
-                dblBoxAmount = Val(txtField3.Text)
+                dblBoxAmount = ToDecimal(txtField3.Text)
             Case "5"
-                dblBoxAmount = Val(txtField5.Text)
+                dblBoxAmount = ToDecimal(txtField5.Text)
             Case "6"
-                dblBoxAmount = Val(txtField6.Text)
+                dblBoxAmount = ToDecimal(txtField6.Text)
             Case "7"
-                dblBoxAmount = Val(txtField8.Text)
+                dblBoxAmount = ToDecimal(txtField8.Text)
             Case "8"
-                dblBoxAmount = Val(txtField9.Text)
+                dblBoxAmount = ToDecimal(txtField9.Text)
             Case "9"
-                dblBoxAmount = Val(txtField10.Text)
+                dblBoxAmount = ToDecimal(txtField10.Text)
             Case "13"
-                dblBoxAmount = Val(txtField13.Text)
+                dblBoxAmount = ToDecimal(txtField13.Text)
             Case Else
         End Select
 
@@ -168,32 +168,32 @@ Friend Class Form_1099_MISC_24
                     .Field23 = TextBox1.Text + ""
 
                     
-                    .FederalAmount = Val(txtField4.Text)  'Box 4: Federal income tax withheld         
+                    .FederalAmount = ToDecimal(txtField4.Text)  'Box 4: Federal income tax withheld         
                     .VendorBoxAmount = GetBoxAmount()
 
                     If g_strYear > 2024 Then
-                        .TotalAmount = Val(txtField1.Text) + _
-                                       Val(txtField2.Text) + _
-                                       Val(txtField3.Text) + _
-                                       Val(txtField5.Text) + _
-                                       Val(txtField6.Text) + _
-                                       Val(txtField8.Text) + _
-                                       Val(txtField9.Text) + _
-                                       Val(txtField10.Text) + _
-                                       Val(TextBox1.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text) + _
+                                       ToDecimal(txtField2.Text) + _
+                                       ToDecimal(txtField3.Text) + _
+                                       ToDecimal(txtField5.Text) + _
+                                       ToDecimal(txtField6.Text) + _
+                                       ToDecimal(txtField8.Text) + _
+                                       ToDecimal(txtField9.Text) + _
+                                       ToDecimal(txtField10.Text) + _
+                                       ToDecimal(TextBox1.Text)
                         .Field14 = ""
                     Else
                         .Field14 = txtField13.Text
-                        .TotalAmount = Val(txtField1.Text) + _
-                                       Val(txtField2.Text) + _
-                                       Val(txtField3.Text) + _
-                                       Val(txtField5.Text) + _
-                                       Val(txtField6.Text) + _
-                                       Val(txtField8.Text) + _
-                                       Val(txtField9.Text) + _
-                                       Val(txtField10.Text) + _
-                                       Val(TextBox1.Text) + _
-                                       Val(txtField13.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text) + _
+                                       ToDecimal(txtField2.Text) + _
+                                       ToDecimal(txtField3.Text) + _
+                                       ToDecimal(txtField5.Text) + _
+                                       ToDecimal(txtField6.Text) + _
+                                       ToDecimal(txtField8.Text) + _
+                                       ToDecimal(txtField9.Text) + _
+                                       ToDecimal(txtField10.Text) + _
+                                       ToDecimal(TextBox1.Text) + _
+                                       ToDecimal(txtField13.Text)
                     End If
                     .ChangedDate = Now()
 
@@ -342,7 +342,7 @@ Friend Class Form_1099_MISC_24
             ' "12.36".
             sender.Text = Math.Round(d, 2).ToString("F")
         Catch ex As Exception
-            ' Empty or unconvertible text, such as "1.2.3", leaves the box blank. Val then reads
+            ' Empty or unconvertible text, such as "1.2.3", leaves the box blank. ToDecimal then reads
             ' it as 0.
             sender.Text = ""
             Exit Sub
