@@ -47,20 +47,20 @@ Friend Class Form_1099_MISC_26
             objInfo.Field23 = txtField13a.Text & ""
             objInfo.Field24 = txtField13b_1.Text & ""
             objInfo.Field25 = txtField13b_2.Text & ""
-            objInfo.FederalAmount = Val(txtField4.Text)
+            objInfo.FederalAmount = ToDecimal(txtField4.Text)
             objInfo.VendorBoxAmount = GetBoxAmount()
             If g_strYear > 2024 Then
                 ' From 2025 on, txtField14 is left out of the total. Box 4 (txtField4, the federal
                 ' amount) is never counted. Example: boxes 1=100.00, 2=50.00, 4=10.00 and
-                ' txtField14=20.00 give 150.00 for 2025 and 170.00 for 2024. Val turns empty text
+                ' txtField14=20.00 give 150.00 for 2025 and 170.00 for 2024. ToDecimal turns empty text
                 ' into 0.
-                objInfo.TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) +
-                                    Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) +
-                                    Val(txtField9.Text) + Val(txtField10.Text)
+                objInfo.TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) +
+                                    ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) +
+                                    ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text)
             Else
-                objInfo.TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) +
-                                    Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) +
-                                    Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField14.Text)
+                objInfo.TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) +
+                                    ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) +
+                                    ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField14.Text)
             End If
             objInfo.CreateDate = Now
 
@@ -80,24 +80,24 @@ Friend Class Form_1099_MISC_26
         GetBoxAmount = 0
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                GetBoxAmount = Val(txtField1.Text)
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "2"
-                GetBoxAmount = Val(txtField2.Text)
+                GetBoxAmount = ToDecimal(txtField2.Text)
             Case "3"
-                GetBoxAmount = Val(txtField3.Text)
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "5"
-                GetBoxAmount = Val(txtField5.Text)
+                GetBoxAmount = ToDecimal(txtField5.Text)
             Case "6"
-                GetBoxAmount = Val(txtField6.Text)
+                GetBoxAmount = ToDecimal(txtField6.Text)
             Case "8"
-                GetBoxAmount = Val(txtField8.Text)
+                GetBoxAmount = ToDecimal(txtField8.Text)
             Case "9"
-                GetBoxAmount = Val(txtField9.Text)
+                GetBoxAmount = ToDecimal(txtField9.Text)
             Case "10"
-                GetBoxAmount = Val(txtField10.Text)
+                GetBoxAmount = ToDecimal(txtField10.Text)
             ' Box "14" takes its amount from txtField11, not from txtField14.
             Case "14"
-                GetBoxAmount = Val(txtField11.Text)
+                GetBoxAmount = ToDecimal(txtField11.Text)
         End Select
     End Function
     Private Sub UpdateInfo()
@@ -145,16 +145,16 @@ Friend Class Form_1099_MISC_26
                     .Field23 = txtField13a.Text & ""
                     .Field24 = txtField13b_1.Text & ""
                     .Field25 = txtField13b_2.Text & ""
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
                     If g_strYear > 2024 Then
-                        .TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) +
-                                    Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) +
-                                    Val(txtField9.Text) + Val(txtField10.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) +
+                                    ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) +
+                                    ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text)
                     Else
-                        .TotalAmount = Val(txtField1.Text) + Val(txtField2.Text) + Val(txtField3.Text) +
-                                    Val(txtField5.Text) + Val(txtField6.Text) + Val(txtField8.Text) +
-                                    Val(txtField9.Text) + Val(txtField10.Text) + Val(txtField14.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField2.Text) + ToDecimal(txtField3.Text) +
+                                    ToDecimal(txtField5.Text) + ToDecimal(txtField6.Text) + ToDecimal(txtField8.Text) +
+                                    ToDecimal(txtField9.Text) + ToDecimal(txtField10.Text) + ToDecimal(txtField14.Text)
                     End If
                     .ChangedDate = Now
                 End With
