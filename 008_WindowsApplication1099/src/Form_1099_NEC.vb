@@ -28,10 +28,10 @@ Friend Class Form_1099_NEC
                 .Field9 = txtField7_2.Text
                 .Field10 = IIf(CheckBox3.Checked = True, "X", "")
                 .Payroll = False
-                ' Val returns 0 for empty text and stops at the first character it cannot read.
-                .FederalAmount = Val(txtField4.Text)
+                ' ToDecimal reads the box in the current culture, as Leave writes it; empty text gives 0.
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
-                .TotalAmount = Val(txtField1.Text)
+                .TotalAmount = ToDecimal(txtField1.Text)
 
                 .CreateDate = Now()
 
@@ -53,7 +53,7 @@ Friend Class Form_1099_NEC
         ' makes SelectedItem Nothing and this throws.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                results = Val(txtField1.Text)
+                results = ToDecimal(txtField1.Text)
             Case Else
 
         End Select
@@ -89,9 +89,9 @@ Friend Class Form_1099_NEC
                     .Field8 = txtField6_2.Text
                     .Field9 = txtField7_2.Text
                     .Field10 = IIf(CheckBox3.Checked = True, "X", "")
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text)
 
                     .ChangedDate = Now()
 
