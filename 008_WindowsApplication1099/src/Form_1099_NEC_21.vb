@@ -33,8 +33,8 @@ Partial Class Form_1099_NEC_21
                 .Field11 = IIf(CheckBox2.Checked = True, "x", "")
                 With MyEntry
                     .Payroll = False
-                    ' Val stops at the first character it can't read, and empty text gives 0.
-                    .FederalAmount = Val(txtField4.Text)
+                    ' ToDecimal reads the box in the current culture, as Leave writes it; empty text gives 0.
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
 
                     ' Years after 2024 also store box 3 in Field4 and add it to the total. For
@@ -42,9 +42,9 @@ Partial Class Form_1099_NEC_21
                     ' years total box 1 alone.
                     If g_strYear > 2024 Then
                         .Field4 = txtField3.Text
-                        .TotalAmount = Val(txtField1.Text) + Val(txtField3.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField3.Text)
                     Else
-                        .TotalAmount = Val(txtField1.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text)
                     End If
 
                     .CreateDate = Now()
@@ -67,11 +67,11 @@ Partial Class Form_1099_NEC_21
         ' this throws.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                GetBoxAmount = Val(txtField1.Text)
+                GetBoxAmount = ToDecimal(txtField1.Text)
             Case "3"
-                GetBoxAmount = Val(txtField3.Text)
+                GetBoxAmount = ToDecimal(txtField3.Text)
             Case "4"
-                GetBoxAmount = Val(txtField4.Text)
+                GetBoxAmount = ToDecimal(txtField4.Text)
         End Select
 
     End Function
@@ -101,15 +101,15 @@ Partial Class Form_1099_NEC_21
                     .Field10 = txtField7_2.Text
                     .Field11 = IIf(CheckBox2.Checked = True, "x", "")
 
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
                     ' Uses the same year rule as AddNewInfo, so a record keeps the same totals
                     ' whether it was added or updated.
                     If g_strYear > 2024 Then
                         .Field4 = txtField3.Text
-                        .TotalAmount = Val(txtField1.Text) + Val(txtField3.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text) + ToDecimal(txtField3.Text)
                     Else
-                        .TotalAmount = Val(txtField1.Text)
+                        .TotalAmount = ToDecimal(txtField1.Text)
                     End If
                     .ChangedDate = Now()
                 End With
