@@ -274,6 +274,10 @@ Friend Class Form_1099_MISC_20
 
         Catch ex As Exception
             cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             Exit Sub
         End Try
 
