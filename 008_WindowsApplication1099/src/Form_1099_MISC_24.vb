@@ -292,6 +292,10 @@ Friend Class Form_1099_MISC_24
             ' This runs when loading fails, including when no record matches. It selects the first
             ' box number so that GetBoxAmount and the save routines have a SelectedItem.
             cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
         End Try
     End Sub
 
