@@ -184,6 +184,10 @@ Partial Class Form_1099_NEC_21
             ' First throws when no row has the id, so this also covers a new entry. The box list
             ' then falls back to its first item.
             cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
         End Try
     End Sub
 
