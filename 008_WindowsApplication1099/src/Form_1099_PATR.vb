@@ -174,6 +174,10 @@ Friend Class Form_1099_PATR
             ' A new entry ends up here, because First throws when no row has the id; the add flag
             ' keeps its value and the first box is preselected.
             cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
         End Try
 
     End Sub
