@@ -147,6 +147,8 @@ Friend Class Form_VendorInfo
         Catch ex As Exception
             cmbState.SelectedIndex = 0
             cmb1099.SelectedIndex = 0
+            MsgBox("LOADING RECORD: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+            ActOk.Enabled = False
         End Try
     End Sub
     Private Sub GetBoxNumberForForm() Handles cmb1099.SelectedIndexChanged
