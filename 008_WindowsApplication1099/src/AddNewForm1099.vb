@@ -98,6 +98,7 @@ Friend Class AddNewForm1099
     Private Sub AddNewForm1099_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If cmb1099Form.Focused Then Exit Select
                 SendKeys.Send(StringProtection.StringTable.GetString(190246))
         End Select
     End Sub
