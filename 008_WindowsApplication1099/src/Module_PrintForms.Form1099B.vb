@@ -109,6 +109,8 @@ Partial Module Module_PrintForms
         r = C1PdfDocument1.PageRectangle
         stf = New StringFormat
         Dim objSecurity As New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {ft, img})
         Try
 
             stf.LineAlignment = StringAlignment.Center
@@ -213,11 +215,11 @@ Partial Module Module_PrintForms
                         End If
                         r.X = x + 370
                         r.Y = y + 175 + (offsetY * rowCounter)
-                        ms = IIf(qsPayerInfo.Corrected = "B" Or qsPayerInfo.Corrected = "C", "CORRECTED", "")
+                        ms = ""
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         r.X = x + 370
                         r.Y = y + 185 + (offsetY * rowCounter)
-                        ms = IIf(qsPayerInfo.Field10 = "0" Or qsPayerInfo.Corrected = "A" Or qsPayerInfo.Corrected = "C", "FATCA filing requirement", "")
+                        ms = IIf(qsPayerInfo.Field10 = "0", "FATCA filing requirement", "")
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         ' Every year with a background here is above 2018, so this column always
                         ' prints for those years.
