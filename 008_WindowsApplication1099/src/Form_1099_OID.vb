@@ -220,13 +220,11 @@ Partial Class Form_1099_OID
         Catch ex As Exception
             ' This is the path for a new entry or a failed company or vendor lookup: the first box
             ' number in the list is selected so later SelectedItem calls have a value.
-            If g_blnAddNewInformation Then
-                cmbBoxNumber.SelectedIndex = 0
-            Else
-                ' An entry being edited did not load: OK would overwrite it with these boxes.
-                MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
-                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
             End If
+            cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub 'RetrieveInfomation
     Private Sub Form_1099_OID_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -271,7 +269,7 @@ Partial Class Form_1099_OID
     End Sub 'TextaAmountBox_KeyPress
     Private Sub TextaAmountBox_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtField1.Leave, txtField2.Leave, txtField3.Leave, txtField4.Leave, txtField5.Leave, txtField6.Leave, txtField8.Leave, txtField9.Leave, txtField10.Leave, txtField11.Leave, txtField13_1.Leave, txtField13_2.Leave
         Try
-            Dim dblAmount As Decimal = CDec(sender.Amount)
+            Dim dblAmount As Decimal = CDec(sender.Text)
             sender.Text = Decimal.Round(dblAmount, 2).ToString("0.00")
         Catch ex As Exception
             sender.Text = ""

@@ -1,7 +1,7 @@
 ''' <summary>
-''' The 1099-MISC, 1099-NEC and 1099-PATR entry screens of issue #61: a new 2021 MISC entry saved,
-''' amounts typed under a comma-decimal culture saved as typed, the totals of added and edited
-''' entries, and an entry that fails to load kept from being saved over.
+''' The 1098/1099 entry screens of issue #61: a new 2021 MISC entry saved, an amount with a decimal
+''' comma saved with its cents, the totals of added and edited MISC entries, and an entry or vendor
+''' that fails to load kept from being saved over.
 ''' </summary>
 <Collection("1099")>
 Public Class Issue61FormsBTests
@@ -42,28 +42,55 @@ Public Class Issue61FormsBTests
         Assert.Equal(100D, CDec(co.Returns.Single.TotalAmount))
     End Sub
 
+    ''' <summary>
+    ''' An amount the box shows with a decimal comma, as Leave writes it under a comma-decimal culture,
+    ''' is saved with its cents. The box is the first of the screen's box list (the one a new entry
+    ''' selects, or is given); total is what the screen adds into TotalAmount from that box (0 where
+    ''' it keeps no total).
+    ''' </summary>
     <Theory>
-    <InlineData("Form_1099_MISC_20", 2021, "1099-MISC")>
-    <InlineData("Form_1099_MISC_22", 2022, "1099-MISC")>
-    <InlineData("Form_1099_MISC_24", 2024, "1099-MISC")>
-    <InlineData("Form_1099_MISC_26", 2026, "1099-MISC")>
-    <InlineData("Form_1099_NEC", 2020, "1099-NEC")>
-    <InlineData("Form_1099_NEC_21", 2021, "1099-NEC")>
-    <InlineData("Form_1099_PATR", 2025, "1099-PATR")>
-    Public Sub AnAmountTypedUnderACommaDecimalCulture_IsSavedAsTyped(ByVal name As String, ByVal year As Integer, ByVal type1099 As String)
+    <InlineData("Form_1098", 2025, "1098", "txtField1", 1234.56)>
+    <InlineData("Form_1098_E_26", 2026, "1098-E", "txtField1", 1234.56)>
+    <InlineData("Form_1098_T", 2025, "1098-T", "txtField1", 0)>
+    <InlineData("Form_1098_T_26", 2026, "1098-T", "txtField1", 0)>
+    <InlineData("Form_1099_A", 2025, "1099-A", "txtField2", 0)>
+    <InlineData("Form_1099_B_26", 2026, "1099-B", "txtField1d", 1234.56)>
+    <InlineData("Form_1099_C", 2025, "1099-C", "txtField2", 1234.56)>
+    <InlineData("Form_1099_DIV", 2025, "1099-DIV", "txtField1a", 1234.56)>
+    <InlineData("Form_1099_INT", 2025, "1099-INT", "txtField1", 1234.56)>
+    <InlineData("Form_1099_K", 2025, "1099-K", "txtField1a", 1234.56)>
+    <InlineData("Form_1099_K_26", 2026, "1099-K", "txtField1a", 1234.56)>
+    <InlineData("Form_1099_OID", 2025, "1099-OID", "txtField1", 1234.56)>
+    <InlineData("Form_1099_MISC_20", 2021, "1099-MISC", "txtField1", 1234.56)>
+    <InlineData("Form_1099_MISC_22", 2022, "1099-MISC", "txtField1", 1234.56)>
+    <InlineData("Form_1099_MISC_24", 2024, "1099-MISC", "txtField1", 1234.56)>
+    <InlineData("Form_1099_MISC_26", 2026, "1099-MISC", "txtField1", 1234.56)>
+    <InlineData("Form_1099_NEC", 2020, "1099-NEC", "txtField1", 1234.56)>
+    <InlineData("Form_1099_NEC_21", 2021, "1099-NEC", "txtField1", 1234.56)>
+    <InlineData("Form_1099_PATR", 2025, "1099-PATR", "txtField1", 1234.56)>
+    <InlineData("Form_1099_R", 2025, "1099-R", "txtField1", 1234.56)>
+    Public Sub AnAmountWithADecimalComma_IsSavedWithItsCents(ByVal name As String, ByVal year As Integer, ByVal type1099 As String, ByVal box As String, ByVal total As Double)
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
             Dim entry = NewEntry(name, year, type1099)
-            Dim box = Company.Part(entry, "txtField1")
-            box.Text = "1234,5"
-            entry.GetType().GetMethod("TextaAmountBox_Leave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
-                .Invoke(entry, {box, EventArgs.Empty})
+            Company.Part(entry, box).Text = "1234,56"
             Ok(entry)
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
-        Assert.Equal(1234.5D, CDec(co.Returns.Single.TotalAmount))
+        Dim saved = co.Returns.Single
+        Assert.Equal(1234.56D, CDec(saved.VendorBoxAmount))
+        Assert.Equal(CDec(total), CDec(saved.TotalAmount))
+    End Sub
+
+    <Fact>
+    Public Sub Form1099Oid_AnAmountBoxLeft_KeepsItsAmount()
+        Dim entry = DirectCast(NewEntry("Form_1099_OID", 2025, "1099-OID"), Form_1099_OID)
+        entry.txtField1.Text = "1234.5"
+        GetType(Form_1099_OID).GetMethod("TextaAmountBox_Leave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+            .Invoke(entry, {entry.txtField1, EventArgs.Empty})
+        Assert.Equal(1234.5D.ToString("0.00"), entry.txtField1.Text)
     End Sub
 
     <Fact>
@@ -101,6 +128,21 @@ Public Class Issue61FormsBTests
     <InlineData("Form_1099_NEC_21", 2021, "1099-NEC")>
     <InlineData("Form_1099_NEC_26", 2026, "1099-NEC")>
     <InlineData("Form_1099_PATR", 2025, "1099-PATR")>
+    <InlineData("Form_1098", 2025, "1098")>
+    <InlineData("Form_1098_E", 2025, "1098-E")>
+    <InlineData("Form_1098_E_26", 2026, "1098-E")>
+    <InlineData("Form_1098_T", 2025, "1098-T")>
+    <InlineData("Form_1098_T_26", 2026, "1098-T")>
+    <InlineData("Form_1099_A", 2025, "1099-A")>
+    <InlineData("Form_1099_B", 2025, "1099-B")>
+    <InlineData("Form_1099_B_26", 2026, "1099-B")>
+    <InlineData("Form_1099_C", 2025, "1099-C")>
+    <InlineData("Form_1099_DIV", 2025, "1099-DIV")>
+    <InlineData("Form_1099_INT", 2025, "1099-INT")>
+    <InlineData("Form_1099_K", 2025, "1099-K")>
+    <InlineData("Form_1099_K_26", 2026, "1099-K")>
+    <InlineData("Form_1099_OID", 2025, "1099-OID")>
+    <InlineData("Form_1099_NEC", 2020, "1099-NEC")>
     Public Sub AnEntryThatFailsToLoad_IsNotSavedOver(ByVal name As String, ByVal year As Integer, ByVal type1099 As String)
         Utility.g_strYear = year
         Utility.g_MyVendorID = co.AddVendor("V100", "Acme Consulting LLC", type1099, "1")
