@@ -51,6 +51,8 @@ Partial Module Module_PrintForms
         Dim l_rect As RectangleF = C1PdfDocument1.PageRectangle
         Dim sFormat As New StringFormat()
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {sFont, l_image})
         Try
             Dim l_id As Long
             ' Text is centred vertically in a 25-point-high box. Each Y offset below marks the
