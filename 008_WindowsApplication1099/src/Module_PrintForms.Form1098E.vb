@@ -55,6 +55,8 @@ Partial Module Module_PrintForms
         sf1 = New StringFormat
         Dim oSecurity = New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {f12, imgFace})
         Try
             sf1.LineAlignment = StringAlignment.Center
             sf1.Alignment = StringAlignment.Near
