@@ -66,6 +66,8 @@ Partial Module Module_PrintForms
         Dim rc As RectangleF = C1PdfDocument1.PageRectangle
         Dim strFormat As New StringFormat
         Dim objSec As New WELSANOR.MainSecurityManager()
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {fontItem, backImage})
         Try
             Dim recordId As Long
             With strFormat
