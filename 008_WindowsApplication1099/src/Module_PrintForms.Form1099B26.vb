@@ -62,6 +62,8 @@ Partial Module Module_PrintForms
         Dim PageRectangle As RectangleF = C1PdfDocument1.PageRectangle
         Dim format1 As New StringFormat
         Dim objSecurity As New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {n_Font_Type, m_image_background})
         Try
             Dim m_Main_1099_Id As Long
             ' Text is centred vertically in a 25-unit-high band, so each Y below is the top of a
