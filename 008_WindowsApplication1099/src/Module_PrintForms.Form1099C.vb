@@ -60,6 +60,8 @@ Partial Module Module_PrintForms
         Dim StringFormat1 As StringFormat = New StringFormat()
         Dim oManageME As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {PrintFont, bitmap1})
         Try
             StringFormat1.LineAlignment = StringAlignment.Center
             StringFormat1.Alignment = StringAlignment.Near
