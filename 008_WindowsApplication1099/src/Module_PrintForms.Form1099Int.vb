@@ -88,6 +88,8 @@ Partial Module Module_PrintForms
         Dim oSecurityMTS As New WELSANOR.MainSecurityManager
         Dim sValue As String = ""
         Dim sValue_B As String = ""
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {ft, newImage})
         Try
             stringFormat.LineAlignment = StringAlignment.Center
             stringFormat.Alignment = StringAlignment.Near
