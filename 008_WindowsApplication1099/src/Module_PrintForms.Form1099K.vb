@@ -97,6 +97,8 @@ Partial Module Module_PrintForms
         Dim oMainSecurityManager As New WELSANOR.MainSecurityManager
 
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {db_font, bmp})
         Try
             Dim vendor_id As Long
             m_formatStringCenter.LineAlignment = StringAlignment.Center
