@@ -54,6 +54,8 @@ Partial Module Module_PrintForms
         Dim abc1 As String
         Dim intCounter As Integer = 0
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {f12, imageBackground})
         Try
             Dim lngId1099 As Long
             printPDFFormat.LineAlignment = StringAlignment.Center
