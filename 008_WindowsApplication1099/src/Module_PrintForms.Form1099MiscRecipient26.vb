@@ -33,6 +33,8 @@ Partial Module Module_PrintForms
 
         Dim objSecurity As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {RFont12, myImage})
         Try
             Dim nMyID As Long
             Dim SMID As String = ""
