@@ -77,6 +77,8 @@ Partial Module Module_PrintForms
         Dim sf1 As New StringFormat()
         Dim securityManager_withEvents As MainSecurityManager = New WELSANOR.MainSecurityManager()
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {fnt, Image0})
         Try
             Dim data1099 As Object
             Dim vendor As Main_Vendors
