@@ -61,6 +61,8 @@ Partial Module Module_PrintForms
 
         ' Used only to decrypt the vendor federal ID before it is drawn.
         Dim sec As MainSecurityManager = New MainSecurityManager()
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {c1ft_Times12, img})
         Try
 
 
