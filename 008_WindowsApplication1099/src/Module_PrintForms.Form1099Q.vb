@@ -47,6 +47,8 @@ Partial Module Module_PrintForms
         Dim objSecurity As New WELSANOR.MainSecurityManager()
 
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {font_07, font_08, bmp})
         Try
 
             Dim id_1099 As Long
@@ -83,7 +85,7 @@ Partial Module Module_PrintForms
                                 ' at the top slot.
                                 rc = New RectangleF(x, y, 1000, 25)
 
-                                If Not (Utility.g_My1099Copy = "Plain Paper") Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+                                If Not (Utility.g_My1099Copy = "Plain Paper") AndAlso bmp IsNot Nothing Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 
                             End If
 
