@@ -77,6 +77,8 @@ Partial Module Module_PrintForms
 
         Dim eSecurity As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {PrintFont, m_ImageOri})
         Try
             Dim oPageSetting As New clsPageSetting
             PrintFormat.LineAlignment = StringAlignment.Center
