@@ -59,6 +59,8 @@ Partial Module Module_PrintForms
 
         Dim fmt As New StringFormat
         Dim Security_Manager = New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {font1, imgTemp})
         Try
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near
