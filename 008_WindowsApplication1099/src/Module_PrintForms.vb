@@ -8,6 +8,11 @@ Imports System.Reflection
 Partial Module Module_PrintForms
 
     ''' <summary>
+    ''' Images and fonts a print drew with. Form_Print1099 disposes them after the PDF is saved.
+    ''' </summary>
+    Friend ReadOnly m_PrintResources As New List(Of IDisposable)
+
+    ''' <summary>
     ''' Draws one patronage dividend form for each visible, checked grid row, three per page, offset
     ''' by x and y. ht_company must hold payer items under keys 0 to 7.
     ''' </summary>
@@ -78,6 +83,8 @@ Partial Module Module_PrintForms
         Dim sf_center As StringFormat = New System.Drawing.StringFormat
         Dim securitymgr As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {ft1, img})
         Try
             Dim tt4 As String = ""
             Dim iid As Long
@@ -146,6 +153,7 @@ Partial Module Module_PrintForms
                             ' example "2023" becomes "23", and never on the C-2 copy.
                             If g_strYear > 2024 Then
                                 Dim ft2 As Font = New Font("Courier New", 8)
+                                m_PrintResources.Add(ft2)
 
                                 rectF1.X = x + 405
                                 rectF1.Y = y + 86 + (c2 * linecount)
@@ -153,6 +161,7 @@ Partial Module Module_PrintForms
                                 C1PdfDocument1.DrawString(g_strYear, ft1, Brushes.Black, rectF1, sf_center)
                             ElseIf g_strYear > 2022 AndAlso g_My1099Copy <> "C-2 Copy" Then
                                 Dim ft2 As Font = New Font("Courier New", 8)
+                                m_PrintResources.Add(ft2)
 
                                 rectF1.X = x + 415
                                 rectF1.Y = y + 86 + (c2 * linecount)
