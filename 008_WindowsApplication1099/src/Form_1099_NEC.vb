@@ -28,10 +28,10 @@ Friend Class Form_1099_NEC
                 .Field9 = txtField7_2.Text
                 .Field10 = IIf(CheckBox3.Checked = True, "X", "")
                 .Payroll = False
-                ' Val returns 0 for empty text and stops at the first character it cannot read.
-                .FederalAmount = Val(txtField4.Text)
+                ' ToDecimal reads the box in the current culture, as Leave writes it; empty text gives 0.
+                .FederalAmount = ToDecimal(txtField4.Text)
                 .VendorBoxAmount = GetBoxAmount()
-                .TotalAmount = Val(txtField1.Text)
+                .TotalAmount = ToDecimal(txtField1.Text)
 
                 .CreateDate = Now()
 
@@ -53,7 +53,7 @@ Friend Class Form_1099_NEC
         ' makes SelectedItem Nothing and this throws.
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                results = Val(txtField1.Text)
+                results = ToDecimal(txtField1.Text)
             Case Else
 
         End Select
@@ -89,9 +89,9 @@ Friend Class Form_1099_NEC
                     .Field8 = txtField6_2.Text
                     .Field9 = txtField7_2.Text
                     .Field10 = IIf(CheckBox3.Checked = True, "X", "")
-                    .FederalAmount = Val(txtField4.Text)
+                    .FederalAmount = ToDecimal(txtField4.Text)
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text)
 
                     .ChangedDate = Now()
 
@@ -135,9 +135,9 @@ Friend Class Form_1099_NEC
             ' This context only reads the record, so change tracking is not needed.
             db.ObjectTrackingEnabled = False
             my1099TranID = CLng(g_My1099EntriesID)
-            ' With no saved record, First throws, and the Catch preselects the first box number.
+            ' With no saved record, FirstOrDefault returns Nothing and the first box number is preselected.
             Dim objOrigin As Main_1099 =
-                        (From p In db.Main_1099 Where p.Id.Equals(my1099TranID)).First
+                        (From p In db.Main_1099 Where p.Id.Equals(my1099TranID)).FirstOrDefault
 
             If objOrigin IsNot Nothing Then
                 With objOrigin
@@ -162,14 +162,20 @@ Friend Class Form_1099_NEC
                     CheckBox3.Checked = IIf(.Field10 = "X", True, False)
 
                 End With
-            End If
 
-            ' This is reached only when a record loaded, so Save updates that record instead of
-            ' inserting.
-            g_blnAddNewInformation = False
+                ' This is reached only when a record loaded, so Save updates that record instead of
+                ' inserting.
+                g_blnAddNewInformation = False
+            Else
+                cmbBoxNumber.SelectedIndex = 0
+            End If
 
         Catch ex As Exception
             cmbBoxNumber.SelectedIndex = 0
+            If g_blnAddNewInformation = False Then
+                MsgBox("1099 Information could not be loaded." & vbNewLine & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
         End Try
     End Sub
 

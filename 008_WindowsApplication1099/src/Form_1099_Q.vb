@@ -37,7 +37,7 @@ Friend Class Form_1099_Q
                 ' Only boxes "1", "2" and "3" yield an amount; any other box stores 0.
                 .VendorBoxAmount = GetBoxAmount()
                 ' The total always comes from field 1, whatever box is chosen.
-                .TotalAmount = Val(txtField1.Text)
+                .TotalAmount = ToDecimal(txtField1.Text)
                 .CreateDate = Now()
 
                 dbContext.Main_1099.InsertOnSubmit(newMain_1099)
@@ -53,7 +53,7 @@ Friend Class Form_1099_Q
 
     ''' <summary>
     ''' Returns the amount of the text box matching the selected box number, or 0 for any other box.
-    ''' Val gives 0 for empty text.
+    ''' ToDecimal gives 0 for empty text.
     ''' </summary>
     Private Function GetBoxAmount() As Decimal
         Dim ValueGet As Decimal = 0
@@ -61,11 +61,11 @@ Friend Class Form_1099_Q
 
         Select Case cmbBoxNumber.SelectedItem.ToString.ToUpper
             Case "1"
-                ValueGet = Val(txtField1.Text)
+                ValueGet = ToDecimal(txtField1.Text)
             Case "2"
-                ValueGet = Val(txtField2.Text)
+                ValueGet = ToDecimal(txtField2.Text)
             Case "3"
-                ValueGet = Val(txtField3.Text)
+                ValueGet = ToDecimal(txtField3.Text)
         End Select
 
         Return ValueGet
@@ -85,6 +85,7 @@ Friend Class Form_1099_Q
             '-------------------------------------------------------
             If Nothing IsNot getMain_1099 Then
                 With getMain_1099
+                    .BoxNumber = cmbBoxNumber.SelectedItem.ToString.ToUpper
                     .Void = IIf(Me.chkVoid.Checked = True, 1, 0)
                     .Corrected = IIf(Me.chkCorrected.Checked = True, 1, 0)
                     .Field1 = txtField1.Text
@@ -99,7 +100,7 @@ Friend Class Form_1099_Q
                     '------------------------------------------------------------------
                     .FederalAmount = 0
                     .VendorBoxAmount = GetBoxAmount()
-                    .TotalAmount = Val(txtField1.Text)
+                    .TotalAmount = ToDecimal(txtField1.Text)
                     .ChangedDate = Now()
                 End With
                 dbContext.SubmitChanges()
@@ -175,7 +176,11 @@ Friend Class Form_1099_Q
             g_blnAddNewInformation = False
         Catch ex As Exception
             ' Any failure while loading, including company or vendor lookup, lands here and leaves
-            ' the flag unchanged.
+            ' the flag unchanged. An entry opened for editing that fails to load is reported.
+            If g_blnAddNewInformation = False Then
+                MsgBox("Error retrieving 1099 info: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
+                ActOk.Enabled = False
+            End If
             cmbBoxNumber.SelectedIndex = 0
         End Try
     End Sub 'RetrieveInfomation

@@ -40,10 +40,12 @@ Partial Module Module_PrintForms
         textFormat = New StringFormat()
         Dim gMainSecurity As New MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {font, g_Img})
         Try
             textFormat.LineAlignment = StringAlignment.Center
             textFormat.Alignment = StringAlignment.Near
-            Dim Db98 As New MyDatabaseContext(g_strConnectionString)
+            Using Db98 As New MyDatabaseContext(g_strConnectionString)
             ' Fields are 1000 wide and 25 high. Text is vertically centered in that band, so the Y
             ' values mark band tops.
             g_rectagle = New RectangleF(x, y, 1000, 25)
@@ -60,22 +62,22 @@ Partial Module Module_PrintForms
                 End If
 
                 gMainId = C1FlexGrid1.Item(i, 1)
-                Company_1099 = Db98.Main_1099.Where(Function(E) E.Id.Equals(gMainId)).First()
+                Company_1099 = Db98.Main_1099.Where(Function(E) E.Id.Equals(gMainId)).FirstOrDefault()
                 If Company_1099 Is Nothing Then
                     Continue For
                 End If
                 Dim g_VendorId As String = Company_1099.VendorID.ToString()
                 Dim AddressLine1 As String = String.Empty
                 Dim AddressLine2 As String = String.Empty
-                Vendors = Db98.Main_Vendors.Where(Function(E) E.Id.Equals(g_VendorId)).First()
+                Vendors = Db98.Main_Vendors.Where(Function(E) E.Id.Equals(g_VendorId)).FirstOrDefault()
                 If Vendors IsNot Nothing Then
                     ' A fourth return starts a new page. The row counter and rectangle are reset,
-                    ' and the background is redrawn for every copy except C1.
+                    ' and the background is redrawn when one was loaded.
                     If g_row = g_RowCount Then
                         g_row = 0
                         C1PdfDocument1.NewPage()
                         g_rectagle = New RectangleF(x, y, 1000, 25)
-                        If Not g_My1099Copy = g_Copy_C1 Then
+                        If g_Img IsNot Nothing Then
                             C1PdfDocument1.DrawImage(g_Img, C1PdfDocument1.PageRectangle)
                         End If
                     End If
@@ -163,6 +165,7 @@ Partial Module Module_PrintForms
                 ' page stays blank.
                 g_row += 1
             Next
+            End Using
 
 
         Catch ex As Exception

@@ -38,11 +38,13 @@ Partial Module Module_PrintForms
         sf = New StringFormat()
         Dim objSecurity As WELSANOR.MainSecurityManager = New WELSANOR.MainSecurityManager()
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {fontReport_data, fs})
         Try
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
             ' Each field is drawn in a 1000 by 25 band. With LineAlignment Center, the text is
             ' centred vertically on the band's Y.
@@ -68,7 +70,7 @@ Partial Module Module_PrintForms
                     Dim strFirstAddress As String = String.Empty
                     Dim strSecondAdress As String = String.Empty
 
-                    Dim objVendor As Main_Vendors = db.Main_Vendors.Where(Function(z) z.Id.Equals(strVendorID)).First()
+                    Dim objVendor As Main_Vendors = db.Main_Vendors.Where(Function(z) z.Id.Equals(strVendorID)).FirstOrDefault()
                     If objVendor Is Nothing = False Then
 
                         ' The new page is opened only when a fourth record actually needs a slot,
@@ -228,6 +230,7 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
 
         Catch ex As Exception
             ' Any failure ends the whole loop. Pages already drawn stay in the document.

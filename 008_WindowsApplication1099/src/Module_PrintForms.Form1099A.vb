@@ -65,6 +65,8 @@ Partial Module Module_PrintForms
         sf = New StringFormat
         objDB = New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {ff, img})
         Try
             Dim d1099Id As Long
 
@@ -72,7 +74,7 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim dbWzrd As MyDatabaseContext = New MyDatabaseContext(g_strConnectionString)
+            Using dbWzrd As New MyDatabaseContext(g_strConnectionString)
 
             rectf = New RectangleF(x, y, 1000, 25)
 
@@ -82,11 +84,11 @@ Partial Module Module_PrintForms
                 ' unchecked rows are skipped.
                 If Not (C1FlexGrid1.Rows(i).Visible AndAlso C1FlexGrid1(i, 2)) Then Continue For
                 d1099Id = C1FlexGrid1(i, 1)
-                Dim file1099 As Object = (From p In dbWzrd.Main_1099 Where p.Id.Equals(d1099Id)).First
+                Dim file1099 As Object = (From p In dbWzrd.Main_1099 Where p.Id.Equals(d1099Id)).FirstOrDefault
 
                 If Not file1099 Is Nothing Then
                     Dim y2 As String = file1099.VendorID.ToString()
-                    objVendor = (From p In dbWzrd.Main_Vendors Where p.Id.Equals(y2)).First() 'index primary key...
+                    objVendor = (From p In dbWzrd.Main_Vendors Where p.Id.Equals(y2)).FirstOrDefault() 'index primary key...
                     If Not objVendor Is Nothing Then
                         ' The page break happens just before drawing the next copy, so no trailing
                         ' blank page is added after the last record.
@@ -207,6 +209,7 @@ Partial Module Module_PrintForms
                     rowCount = rowCount + 1
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             ' An error stops the remaining rows. Copies already drawn stay in the document.

@@ -109,11 +109,13 @@ Partial Module Module_PrintForms
         r = C1PdfDocument1.PageRectangle
         stf = New StringFormat
         Dim objSecurity As New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {ft, img})
         Try
 
             stf.LineAlignment = StringAlignment.Center
             stf.Alignment = StringAlignment.Near
-            Dim dbOrg As New MyDatabaseContext(g_strConnectionString)
+            Using dbOrg As New MyDatabaseContext(g_strConnectionString)
             r = New RectangleF(x, y, 1000, 25)
             Dim PayerID As Long = 0
             ' Starts after the fixed header rows. Column 1 holds the payer Id and column 2 holds
@@ -124,7 +126,7 @@ Partial Module Module_PrintForms
                 If Not (CBool(C1FlexGrid1.Rows(i).Visible) AndAlso CBool(C1FlexGrid1(i, 2))) Then Continue For
                 PayerID = C1FlexGrid1(i, 1)
                 Dim qsPayerInfo As Object = (From p1099 In dbOrg.Main_1099
-                                  Where p1099.Id = PayerID).First
+                                  Where p1099.Id = PayerID).FirstOrDefault
                 If Not qsPayerInfo Is Nothing Then
 
                     ' The vendor lookup compares the vendor Id as a string.
@@ -132,16 +134,16 @@ Partial Module Module_PrintForms
 
                     Dim qsVendorInfo = (From pv In dbOrg.Main_Vendors
                                         Where pv.Id.Equals(vendorKey)
-                                       ).First
+                                       ).FirstOrDefault
                     If Not qsVendorInfo Is Nothing Then
                         ' The page break waits until a third form is about to be drawn, so the
-                        ' last page never ends up empty. Every new page except a Blank one gets
-                        ' the background redrawn.
+                        ' last page never ends up empty. Every new page gets the background
+                        ' redrawn when one was loaded.
                         If rowCounter = maxRowCounter Then
                             rowCounter = 0
                             C1PdfDocument1.NewPage()
                             r = New RectangleF(x, y, 1000, 25)
-                            If g_My1099Copy <> "Blank" Then
+                            If img IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
                             End If
                         End If
@@ -213,11 +215,11 @@ Partial Module Module_PrintForms
                         End If
                         r.X = x + 370
                         r.Y = y + 175 + (offsetY * rowCounter)
-                        ms = IIf(qsPayerInfo.Corrected = "B" Or qsPayerInfo.Corrected = "C", "CORRECTED", "")
+                        ms = ""
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         r.X = x + 370
                         r.Y = y + 185 + (offsetY * rowCounter)
-                        ms = IIf(qsPayerInfo.Field10 = "0" Or qsPayerInfo.Corrected = "A" Or qsPayerInfo.Corrected = "C", "FATCA filing requirement", "")
+                        ms = IIf(qsPayerInfo.Field10 = "0", "FATCA filing requirement", "")
                         C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         ' Every year with a background here is above 2018, so this column always
                         ' prints for those years.
@@ -360,6 +362,7 @@ Partial Module Module_PrintForms
 
 
             Next
+            End Using
         Catch ex As Exception
                 MsgBox("Error in printing 1099 B file: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)
         End Try

@@ -74,6 +74,8 @@ Partial Module Module_PrintForms
         Dim fmt As StringFormat = New StringFormat()
 
         Dim SecureData As New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {myFont, imgBack})
         Try
             Dim CompanyImage As String
             Dim Address2Name As String
@@ -82,7 +84,7 @@ Partial Module Module_PrintForms
             ' points below r.Y.
             fmt.LineAlignment = StringAlignment.Center 'Align text to center
             fmt.Alignment = StringAlignment.Near
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             ' The width of 1000 keeps long values from wrapping onto the next field. The rectangle
             ' is rebuilt after every page break.
             r = New System.Drawing.RectangleF(x, y, 1000, 25)
@@ -111,7 +113,7 @@ Partial Module Module_PrintForms
                     Address2Name = String.Empty
 
                     'Store current Vendor information
-                    Dim vndRec As Main_Vendors = (From c In db.Main_Vendors Where c.Id.Equals(RowType)).First
+                    Dim vndRec As Main_Vendors = (From c In db.Main_Vendors Where c.Id.Equals(RowType)).FirstOrDefault
                     If (vndRec IsNot Nothing) Then
 
 
@@ -124,7 +126,7 @@ Partial Module Module_PrintForms
                             ' Only the first page gets its background at the top of the method, so
                             ' every new page must draw imgBack again. The copy named by resource
                             ' 24252 is left without it.
-                            If g_My1099Copy <> GetResString(24252) Then
+                            If g_My1099Copy <> GetResString(24252) AndAlso imgBack IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(imgBack, C1PdfDocument1.PageRectangle)
                             End If
                         End If
@@ -426,6 +428,7 @@ Partial Module Module_PrintForms
                 End If 'If (m1099 IsNot Nothing) Then
 
             Next
+            End Using
 
         Catch ex As Exception
             ' Pages already drawn stay in the document. Only the rest of the batch is dropped.

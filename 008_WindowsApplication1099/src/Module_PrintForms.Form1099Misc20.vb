@@ -74,6 +74,8 @@ Partial Module Module_PrintForms
         Dim sf As New StringFormat
         Dim sec As New WELSANOR.MainSecurityManager()
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {printFont, img})
         Try
             Dim recordId As Long
 
@@ -81,7 +83,7 @@ Partial Module Module_PrintForms
             sf.Alignment = StringAlignment.Near
 
             Const r_adj As Integer = 173
-            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
 
             ' Each band is 25 points high and the text is centred vertically, so every Y set below
             ' is the top of a band. The 1000-point width keeps single lines from wrapping.
@@ -107,8 +109,8 @@ Partial Module Module_PrintForms
 
                     Dim vendorId As String = fr_whs.VendorID.ToString()
 
-                    ' First throws here too if no vendor matches, with the same effect as above.
-                    Dim ven As Main_Vendors = db.Main_Vendors.Where(Function(u) u.Id.Equals(vendorId)).First()
+                    ' A vendor that no longer exists gives Nothing, and the row is skipped.
+                    Dim ven As Main_Vendors = db.Main_Vendors.Where(Function(u) u.Id.Equals(vendorId)).FirstOrDefault()
 
                     If ven IsNot Nothing Then
 
@@ -323,7 +325,7 @@ Partial Module Module_PrintForms
                     nCount += 1
                 End If
             Next
-
+            End Using
 
         Catch ex As Exception
             MsgBox(eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv.eHJNYN113(15754) + ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)

@@ -26,20 +26,22 @@ Partial Module Module_PrintForms
         End If
 
         ' This background covers the first page before any row is read, so the document always has
-        ' one form page even when no row is ticked.
-        C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
+        ' one form page even when no row is ticked. A year with no image draws none.
+        If myImage IsNot Nothing Then C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
         Dim currentRectangle1 As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
 
         Dim objSecurity As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {RFont12, myImage})
         Try
             Dim nMyID As Long
             Dim SMID As String = ""
 
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
-            Dim context As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using context As New MyDatabaseContext(Utility.g_strConnectionString)
             ' sf centres text vertically, so each Y value marks the middle of a 25-unit band. The
             ' 1000-unit width keeps long text from wrapping onto the next field.
             currentRectangle1 = New RectangleF(x, y, 1000, 25)
@@ -56,7 +58,7 @@ Partial Module Module_PrintForms
                 ' The vendor key is read from VendorID and matched against Main_Vendors.Id.
                 Dim strVendorID As String = item.VendorID.ToString
 
-                Dim itemVendor As Main_Vendors = (From d In context.Main_Vendors Where d.Id.Equals(strVendorID)).First
+                Dim itemVendor As Main_Vendors = (From d In context.Main_Vendors Where d.Id.Equals(strVendorID)).FirstOrDefault
                 If itemVendor IsNot Nothing Then
 
                     ' The page break comes before drawing, so the first form shares the page whose
@@ -67,7 +69,7 @@ Partial Module Module_PrintForms
                         nCount = 0
                         C1PdfDocument1.NewPage()
                         currentRectangle1 = New RectangleF(x, y, 1000, 25)
-                        C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
+                        If myImage IsNot Nothing Then C1PdfDocument1.DrawImage(myImage, C1PdfDocument1.PageRectangle)
                     End If
                     ' These boxes are filled only for years before 2025.
                     If (Utility.g_strYear < 2025) Then
@@ -262,6 +264,7 @@ Partial Module Module_PrintForms
                 ' including rows whose vendor lookup gave nothing.
                 nCount = nCount + 1
             Next
+            End Using
         Catch ex As Exception
             ' Any exception stops the remaining rows. Pages already drawn stay in the document,
             ' and the message is shown with g_MSGText as the caption.

@@ -47,13 +47,15 @@ Partial Module Module_PrintForms
         Dim objSecurity As New WELSANOR.MainSecurityManager()
 
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {font_07, font_08, bmp})
         Try
 
             Dim id_1099 As Long
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db As New MyDatabaseContext(Utility.g_strConnectionString)
             rc = New RectangleF(x, y, 1000, 25)
 
             id_1099 = 0
@@ -71,7 +73,7 @@ Partial Module Module_PrintForms
 
                         Dim id_Vendor As String = varClient.VendorID.ToString
 
-                        Dim varClientBilling = db.Main_Vendors.Where(Function(c) c.Id.Equals(id_Vendor)).First()
+                        Dim varClientBilling = db.Main_Vendors.Where(Function(c) c.Id.Equals(id_Vendor)).FirstOrDefault()
                         If varClientBilling IsNot Nothing Then
 
                             ' num_of_pages counts forms on the current page (0 to 2), not pages.
@@ -83,7 +85,7 @@ Partial Module Module_PrintForms
                                 ' at the top slot.
                                 rc = New RectangleF(x, y, 1000, 25)
 
-                                If Not (Utility.g_My1099Copy = "Plain Paper") Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
+                                If Not (Utility.g_My1099Copy = "Plain Paper") AndAlso bmp IsNot Nothing Then C1PdfDocument1.DrawImage(bmp, C1PdfDocument1.PageRectangle)
 
                             End If
 
@@ -199,6 +201,7 @@ Partial Module Module_PrintForms
                     End If
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             MsgBox("Overflow:" + ex.Message, MsgBoxStyle.Exclamation, Module_MSG.g_MSGText)

@@ -42,6 +42,8 @@ Partial Module Module_PrintForms
 
         Dim fmtRight As StringFormat = New StringFormat()
         Dim oSecurity As New MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {fnt_arial_11, fnt_arial_09, imgBackground})
         Try
             Dim ff As Long
 
@@ -49,7 +51,7 @@ Partial Module Module_PrintForms
             ' the name of fmtRight suggests.
             fmtRight.LineAlignment = StringAlignment.Center
             fmtRight.Alignment = StringAlignment.Near
-            Dim dbContext As New MyDatabaseContext(g_strConnectionString)
+            Using dbContext As New MyDatabaseContext(g_strConnectionString)
 
             ' Only X and Y change from here on; the 1000 by 25 size stays the same for every
             ' field.
@@ -72,7 +74,7 @@ Partial Module Module_PrintForms
                 If q1 IsNot Nothing Then
                     Dim ff_Vendor As String = q1.VendorID.ToString
 
-                    Dim q As Main_Vendors = dbContext.Main_Vendors.Where(Function(p) p.Id.Equals(ff_Vendor)).First
+                    Dim q As Main_Vendors = dbContext.Main_Vendors.Where(Function(p) p.Id.Equals(ff_Vendor)).FirstOrDefault
                     If q IsNot Nothing Then
 
 
@@ -234,6 +236,7 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
 
         Catch ex As Exception
             ' Pages drawn before the failure stay in the document, and the forms after it are not

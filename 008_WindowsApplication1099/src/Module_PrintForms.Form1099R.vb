@@ -75,7 +75,7 @@ Partial Module Module_PrintForms
                 Case 2020 + 0
                     Img = My.Resources.f1099r_d_20
             End Select
-            C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
+            If Img IsNot Nothing Then C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
             need_address_string = True
         ElseIf g_My1099Copy = My1099Copy_1 Then
             Select Case g_strYear
@@ -118,6 +118,8 @@ Partial Module Module_PrintForms
         Dim rec As RectangleF = C1PdfDocument1.PageRectangle
         Dim sf As New StringFormat
         Dim _MainSecurityManager As New WELSANOR.MainSecurityManager()
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {drawFont, Img})
         Try
 
             Dim _temp As Long
@@ -127,7 +129,7 @@ Partial Module Module_PrintForms
             sf.LineAlignment = StringAlignment.Center
             sf.Alignment = StringAlignment.Near
 
-            Dim db As New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
 
 
             rec = New RectangleF(x, y, 1000, 25)
@@ -138,23 +140,23 @@ Partial Module Module_PrintForms
                 ' Nothing cell converts to False.
                 If (Not C1FlexGrid1.Rows(k).Visible) OrElse (Not CBool(C1FlexGrid1(k, 2))) Then Continue For
                 _temp = C1FlexGrid1(k, 1)
-                ' First throws when no row matches. A missing 1099 or vendor record therefore ends
-                ' the whole run through the Catch below.
+                ' First throws when no row matches. A missing 1099 record therefore ends the whole
+                ' run through the Catch below; a missing vendor only skips its row.
                 Dim result = db.Main_1099.Where(Function(obj) obj.Id.Equals(_temp)).First
                 If Not result Is Nothing Then
                     Dim _temp_2 As String
                     _temp_2 = result.VendorID.ToString()
-                    Dim mVendor As Main_Vendors = (From obj In db.Main_Vendors Where obj.Id.Equals(_temp_2)).First
+                    Dim mVendor As Main_Vendors = (From obj In db.Main_Vendors Where obj.Id.Equals(_temp_2)).FirstOrDefault
                     If mVendor IsNot Nothing Then
 
                         ' The page break happens before drawing, so the page holds records at
                         ' RowCounter 0 and 1. Each new page gets the copy background again unless
-                        ' the copy is 2.
+                        ' the copy is 2 or has no background.
                         If RowCounter = delta Then
                             RowCounter = 0
                             C1PdfDocument1.NewPage()
                             rec = New RectangleF(x, y, 1000, 25)
-                            If g_My1099Copy <> My1099Copy_2 Then
+                            If g_My1099Copy <> My1099Copy_2 AndAlso Img IsNot Nothing Then
                                 C1PdfDocument1.DrawImage(Img, C1PdfDocument1.PageRectangle)
                             End If
                         End If
@@ -365,7 +367,7 @@ Partial Module Module_PrintForms
                 RowCounter += 1
                 End If
             Next k
-
+            End Using
 
         Catch ex As Exception
             MsgBox("PrintPDF:" + ex.Message, MsgBoxStyle.Exclamation, g_MSGText)

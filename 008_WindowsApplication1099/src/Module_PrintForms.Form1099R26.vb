@@ -77,12 +77,14 @@ Partial Module Module_PrintForms
 
         Dim eSecurity As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {PrintFont, m_ImageOri})
         Try
             Dim oPageSetting As New clsPageSetting
             PrintFormat.LineAlignment = StringAlignment.Center
             PrintFormat.Alignment = StringAlignment.Near
 
-            Dim db = New MyDatabaseContext(Utility.g_strConnectionString)
+            Using db = New MyDatabaseContext(Utility.g_strConnectionString)
 
             PrintRectangle = New RectangleF(x, y, 1000, 25)
 
@@ -105,7 +107,7 @@ Partial Module Module_PrintForms
                     Dim strFederalID As String = String.Empty
                     Dim strRoomNo As String = String.Empty
 
-                    Dim _Vendor = db.Main_Vendors.Where(Function(p) p.Id.Equals(_Main1099.VendorID)).First
+                    Dim _Vendor = db.Main_Vendors.Where(Function(p) p.Id.Equals(_Main1099.VendorID)).FirstOrDefault
 
                     If Not _Vendor Is Nothing Then
                         ' Each page holds two records (RowCount). The third record starts a new
@@ -403,6 +405,7 @@ Partial Module Module_PrintForms
                 End If
 
             Next
+            End Using
 
         Catch ex As Exception
             MsgBox("Exception: " & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)

@@ -59,11 +59,13 @@ Partial Module Module_PrintForms
 
         Dim fmt As New StringFormat
         Dim Security_Manager = New WELSANOR.MainSecurityManager
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {font1, imgTemp})
         Try
             fmt.LineAlignment = StringAlignment.Center
             fmt.Alignment = StringAlignment.Near
 
-            Dim oDB As New MyDatabaseContext(g_strConnectionString)
+            Using oDB As New MyDatabaseContext(g_strConnectionString)
             Dim strSearch As String = ""
             Dim nn As Integer = 0
 
@@ -80,7 +82,7 @@ Partial Module Module_PrintForms
                 Dim objMain_1099 As Object = oDB.Main_1099.Where(Function(s) s.Id.Equals(Where_Id)).First
                 If (objMain_1099 IsNot Nothing) Then
                     Dim Where_Vendor_Id As String = objMain_1099.VendorID.ToString
-                    Dim objMain_Vendors As Main_Vendors = oDB.Main_Vendors.Where(Function(s) s.Id.Equals(Where_Vendor_Id)).First
+                    Dim objMain_Vendors As Main_Vendors = oDB.Main_Vendors.Where(Function(s) s.Id.Equals(Where_Vendor_Id)).FirstOrDefault
                     If (objMain_Vendors IsNot Nothing) Then
                         ' The fourth form starts a new page; the first page's background was drawn
                         ' before the loop.
@@ -89,7 +91,7 @@ Partial Module Module_PrintForms
                             C1PdfDocument1.NewPage()
                             ' Resets rect because the previous form moved its X and Y.
                             rect = New RectangleF(x, y, (1000), 25)
-                            If g_My1099Copy <> "D" Then C1PdfDocument1.DrawImage(imgTemp, C1PdfDocument1.PageRectangle)
+                            If g_My1099Copy <> "D" AndAlso imgTemp IsNot Nothing Then C1PdfDocument1.DrawImage(imgTemp, C1PdfDocument1.PageRectangle)
                         End If
 
                         'Print Box 1
@@ -200,6 +202,7 @@ Partial Module Module_PrintForms
                     nn += 1
                 End If
             Next
+            End Using
         Catch ex As Exception
             ' Pages drawn before the error stay in the document.
             MsgBox("Error system, (Error Message=" & ex.Message, MsgBoxStyle.Exclamation, g_MSGText)

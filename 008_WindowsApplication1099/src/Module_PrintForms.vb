@@ -8,6 +8,11 @@ Imports System.Reflection
 Partial Module Module_PrintForms
 
     ''' <summary>
+    ''' Images and fonts a print drew with. Form_Print1099 disposes them after the PDF is saved.
+    ''' </summary>
+    Friend ReadOnly m_PrintResources As New List(Of IDisposable)
+
+    ''' <summary>
     ''' Draws one patronage dividend form for each visible, checked grid row, three per page, offset
     ''' by x and y. ht_company must hold payer items under keys 0 to 7.
     ''' </summary>
@@ -78,6 +83,8 @@ Partial Module Module_PrintForms
         Dim sf_center As StringFormat = New System.Drawing.StringFormat
         Dim securitymgr As New WELSANOR.MainSecurityManager
 
+        ' Form_Print1099 disposes these after the PDF is saved.
+        m_PrintResources.AddRange(New IDisposable() {ft1, img})
         Try
             Dim tt4 As String = ""
             Dim iid As Long
@@ -87,7 +94,7 @@ Partial Module Module_PrintForms
             sf_center.Alignment = StringAlignment.Near
 
 
-            Dim db = New MyDatabaseContext(g_strConnectionString)
+            Using db As New MyDatabaseContext(g_strConnectionString)
             rectF1 = New System.Drawing.RectangleF(x, y, 1000, 25)
 
             iid = 0
@@ -97,14 +104,14 @@ Partial Module Module_PrintForms
                 If C1FlexGrid1.Rows(i).Visible AndAlso C1FlexGrid1.Item(i, 2) Then
                     iid = C1FlexGrid1.Item(i, 1)
 
-                    ' First throws when no record matches. The catch below then ends the whole
-                    ' run, so later rows are not printed.
-                    Dim maindata As Object = db.Main_1099.Where(Function(t) t.Id.Equals(iid)).First()
+                    ' FirstOrDefault gives Nothing when no record matches, so the row is skipped
+                    ' and later rows still print.
+                    Dim maindata As Object = db.Main_1099.Where(Function(t) t.Id.Equals(iid)).FirstOrDefault()
 
                     If maindata IsNot Nothing Then
 
                         Dim vendid = maindata.VendorID.ToString()
-                        Dim vendordata = db.Main_Vendors.Where(Function(t) t.Id.Equals(vendid)).First()
+                        Dim vendordata = db.Main_Vendors.Where(Function(t) t.Id.Equals(vendid)).FirstOrDefault()
 
                         If vendordata IsNot Nothing Then
 
@@ -146,6 +153,7 @@ Partial Module Module_PrintForms
                             ' example "2023" becomes "23", and never on the C-2 copy.
                             If g_strYear > 2024 Then
                                 Dim ft2 As Font = New Font("Courier New", 8)
+                                m_PrintResources.Add(ft2)
 
                                 rectF1.X = x + 405
                                 rectF1.Y = y + 86 + (c2 * linecount)
@@ -153,6 +161,7 @@ Partial Module Module_PrintForms
                                 C1PdfDocument1.DrawString(g_strYear, ft1, Brushes.Black, rectF1, sf_center)
                             ElseIf g_strYear > 2022 AndAlso g_My1099Copy <> "C-2 Copy" Then
                                 Dim ft2 As Font = New Font("Courier New", 8)
+                                m_PrintResources.Add(ft2)
 
                                 rectF1.X = x + 415
                                 rectF1.Y = y + 86 + (c2 * linecount)
@@ -286,6 +295,7 @@ Partial Module Module_PrintForms
                     End If 'maindata IsNot Nothing
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             ' Any failure stops the remaining forms. Pages already drawn stay in the document.
