@@ -1,10 +1,10 @@
 ''' <summary>
-''' The 1099 screens of issue #59: the entries list on an empty year, the 1098 state box kept by a
+''' The 1099 screens: the entries list on an empty year, the 1098 state box kept by a
 ''' saved return, the 1099-B amounts typed under a comma-decimal culture, and the 1096 forms'
 ''' form-type mark.
 ''' </summary>
 <Collection("1099")>
-Public Class Issue59FormsTests
+Public Class FormScreenTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
