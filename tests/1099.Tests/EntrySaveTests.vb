@@ -1,10 +1,10 @@
 ''' <summary>
-''' The 1098/1099 entry screens of issue #61: a new 2021 MISC entry saved, an amount with a decimal
+''' The 1098/1099 entry screens: a new 2021 MISC entry saved, an amount with a decimal
 ''' comma saved with its cents, the totals of added and edited MISC entries, and an entry or vendor
 ''' that fails to load kept from being saved over.
 ''' </summary>
 <Collection("1099")>
-Public Class Issue61FormsBTests
+Public Class EntrySaveTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
