@@ -1,10 +1,10 @@
 ''' <summary>
-''' The 1099 screens of issue #61 (share C): the 1099-Q box letter changed on an edit, the 1099-R
+''' The 1099 screens: the 1099-Q box letter changed on an edit, the 1099-R
 ''' box 2a amount, the quick entry saved twice for a vendor with no stored row, and the adjustment
 ''' saved with no form chosen.
 ''' </summary>
 <Collection("1099")>
-Public Class Issue61FormsCTests
+Public Class EntryBoxAndAdjustTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
