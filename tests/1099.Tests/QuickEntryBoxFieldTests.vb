@@ -1,8 +1,8 @@
 ''' <summary>
-''' The 1099 modules of issue #61: quick entries of form DS stored in each box's own field.
+''' The 1099 modules: quick entries of form DS stored in each box's own field.
 ''' </summary>
 <Collection("1099")>
-Public Class Issue61ModulesTests
+Public Class QuickEntryBoxFieldTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
