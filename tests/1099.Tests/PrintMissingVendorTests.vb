@@ -1,9 +1,9 @@
 ''' <summary>
-''' The 1099 print routines of issue #61: a ticked return whose vendor record is gone leaves its
+''' The 1099 print routines: a ticked return whose vendor record is gone leaves its
 ''' slot blank, and the returns after it still print.
 ''' </summary>
 <Collection("1099")>
-Public Class Issue61PrintFTests
+Public Class PrintMissingVendorTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
