@@ -1,9 +1,9 @@
 ''' <summary>
-''' The 1099 screens of issue #61: the old AME import's vendor rows (GL and payroll tabs) and the
+''' The 1099 screens: the old AME import's vendor rows (GL and payroll tabs) and the
 ''' process from the general ledger on a company with no 1099 vendors.
 ''' </summary>
 <Collection("1099")>
-Public Class Issue61ScreensTests
+Public Class ImportAndProcessScreenTests
     Implements IDisposable
 
     Private ReadOnly co As New Company
