@@ -23,7 +23,7 @@ Module Module_PrintForms
         Dim RowInc As Integer = 396
         Dim YPos As Integer = -5
 
-        Dim U10 As Boolean = False
+        Dim drawFirstCorrectedMark As Boolean = False
         Dim ReportCFlag As Boolean = False
         Dim img As Image = Nothing
 
@@ -45,9 +45,9 @@ Module Module_PrintForms
                 End If
                 img = My.Resources.f1099msc_c_22
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
-                ' U10 turns on the first corrected mark. ReportCFlag turns on the copy label in
+                ' drawFirstCorrectedMark turns on the first corrected mark. ReportCFlag turns on the copy label in
                 ' the footer.
-                U10 = True
+                drawFirstCorrectedMark = True
                 ReportCFlag = True
 
             Case "1-Copy 1 for State Tax Dept-FF" 'Src1
@@ -57,7 +57,7 @@ Module Module_PrintForms
                     img = My.Resources.f1099msc_1_22
                 End If
                 C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
-                U10 = True
+                drawFirstCorrectedMark = True
 
             Case "2-Copy 2 for Recipients Federal Income Tax Return-FF" 'Src2
                 If Utility.g_strYear = 2025 Then
@@ -76,7 +76,7 @@ Module Module_PrintForms
             Case Else
                 y += YPos
                 RowInc = 400
-                U10 = True
+                drawFirstCorrectedMark = True
                 ReportCFlag = True
 
         End Select
@@ -108,16 +108,16 @@ Module Module_PrintForms
 
                 ' First throws when no row matches, and the Catch below then ends the whole run.
                 ' The Nothing test only guards against a null element.
-                Dim U1 As Object = (From a In DB.Main_1099
+                Dim entry As Object = (From a In DB.Main_1099
                                     Where a.Id.Equals(ml_1099_id)).First
 
-                If Not U1 Is Nothing Then
+                If Not entry Is Nothing Then
 
-                    Dim ml_Vendor_id As String = U1.VendorID.ToString
+                    Dim ml_Vendor_id As String = entry.VendorID.ToString
 
-                    Dim U2 As Main_Vendors = (From a In DB.Main_Vendors
+                    Dim vendor As Main_Vendors = (From a In DB.Main_Vendors
                                               Where a.Id.Equals(ml_Vendor_id)).FirstOrDefault
-                    If Not U2 Is Nothing Then
+                    If Not vendor Is Nothing Then
 
                         ' The third form starts a new page. Each page needs its own blank form
                         ' underneath, so the template, when one was loaded, is drawn again unless
@@ -134,14 +134,14 @@ Module Module_PrintForms
                         'Correction
                         oPrintRect.Y = y + 17 + (RowInc * i)
                         oPrintRect.X = x + 173
-                        BoxName = IIf(U1.Corrected, "X", "")
-                        ' The first mark is gated by U10. The second corrected box is always
+                        BoxName = IIf(entry.Corrected, "X", "")
+                        ' The first mark is gated by drawFirstCorrectedMark. The second corrected box is always
                         ' drawn.
-                        If U10 Then C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If drawFirstCorrectedMark Then C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                         '(2nd Corrected Box)
                         oPrintRect.X = x + 231
-                        BoxName = IIf(U1.Corrected, "X", "")
+                        BoxName = IIf(entry.Corrected, "X", "")
                         C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         oPrintRect.X = x + 45
 
@@ -152,8 +152,8 @@ Module Module_PrintForms
                         ' ToDecimal gives 0 for empty or non-numeric text, so blank, zero and negative
                         ' amounts print nothing. "#,###.00" turns 1234.5 into "1,234.50" and 0.5
                         ' into ".50".
-                        If ToDecimal(U1.Field2) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field2), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field2) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field2), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
 
                         oPrintRect.X = x + 45
@@ -186,8 +186,8 @@ Module Module_PrintForms
 
                         ' X must be reset here because the year moved it.
                         oPrintRect.X = x + 305
-                        If ToDecimal(U1.Field3) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field3), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field3) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field3), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
 
                         'Payer's Federal ID
@@ -197,15 +197,15 @@ Module Module_PrintForms
 
                         'Box 2
                         oPrintRect.X = x + 305
-                        If ToDecimal(U1.Field4) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field4), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field4) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field4), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 2
 
                         'Box 3
                         oPrintRect.X = x + 405
-                        If ToDecimal(U1.Field5) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field5), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field5) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field5), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 3
 
@@ -229,26 +229,26 @@ Module Module_PrintForms
                         oPrintRect.X = x + 165
                         ' The vendor's FederalID goes through StringDecrypt with g_MSGText before
                         ' it is drawn.
-                        C1PdfDocument1.DrawString(o_MainSecurityManager.StringDecrypt(U2.FederalID, g_MSGText), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        C1PdfDocument1.DrawString(o_MainSecurityManager.StringDecrypt(vendor.FederalID, g_MSGText), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                         'Box 4
                         oPrintRect.X = x + 305
-                        If ToDecimal(U1.Field6) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field6), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field6) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field6), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 4
 
                         'Box 5
                         oPrintRect.X = x + 405
-                        If ToDecimal(U1.Field7) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field7), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field7) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field7), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 5
 
                         'Vendor's Name
                         oPrintRect.X = x + 45
                         oPrintRect.Y = y + 193 + (RowInc * i)
-                        C1PdfDocument1.DrawString(U2.VendorName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        C1PdfDocument1.DrawString(vendor.VendorName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                         ' On the "A-Original" copy, the account number and box 6 stay on the
                         ' vendor-name row (y + 193). Other copies drop them to y + 195.
@@ -257,26 +257,26 @@ Module Module_PrintForms
                             oPrintRect.X = x + 363
                             ' An account number appears only when the stored return's own copy
                             ' type is the C copy.
-                            BoxName = U1.Field1
+                            BoxName = entry.Field1
                             C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                             'Box 6
                             oPrintRect.X = x + 405
-                            If ToDecimal(U1.Field9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 6
                         Else
                             'Acct #
                             oPrintRect.X = x + 363
                             oPrintRect.Y = y + 195 + (RowInc * i)
-                            BoxName = U1.Field1
+                            BoxName = entry.Field1
                             C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                             'Box 6
                             oPrintRect.X = x + 405
-                            If ToDecimal(U1.Field9) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field9) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field9), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 6
                         End If
@@ -284,47 +284,47 @@ Module Module_PrintForms
                         'Box 7
                         oPrintRect.Y = y + 225 + (RowInc * i)
                         oPrintRect.X = x + 305
-                        If ToDecimal(U1.Field10) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field10), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field10) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field10), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 7
 
                         'Box 8
                         oPrintRect.X = x + 405
-                        If ToDecimal(U1.Field11) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field11), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field11) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field11), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 8
 
                         'Street
-                        If U2.Main_AddressInfo.Address2.Length = 0 Then
+                        If vendor.Main_AddressInfo.Address2.Length = 0 Then
                             oPrintRect.X = x + 45
                             oPrintRect.Y = y + 235 + (RowInc * i)
-                            C1PdfDocument1.DrawString(U2.Main_AddressInfo.Address1, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(vendor.Main_AddressInfo.Address1, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         Else
                             oPrintRect.X = x + 45
-                            C1PdfDocument1.DrawString(U2.Main_AddressInfo.Address1, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(vendor.Main_AddressInfo.Address1, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                             oPrintRect.Y = y + 235 + (RowInc * i)
-                            C1PdfDocument1.DrawString(U2.Main_AddressInfo.Address2, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(vendor.Main_AddressInfo.Address2, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
 
                         'City, State, Zip
                         oPrintRect.Y = y + 266 + (RowInc * i)
                         ' X is still x + 45 from the street lines. Boxes 9 and 10 share this row.
-                        C1PdfDocument1.DrawString(U2.Main_AddressInfo.City & ", " & U2.Main_AddressInfo.State & " " & U2.Main_AddressInfo.Zip, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        C1PdfDocument1.DrawString(vendor.Main_AddressInfo.City & ", " & vendor.Main_AddressInfo.State & " " & vendor.Main_AddressInfo.Zip, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                         'Box 9
                         oPrintRect.X = x + 305
-                        If ToDecimal(U1.Field13) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field13), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field13) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field13), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 9
 
                         'Box 10
                         oPrintRect.X = x + 405
-                        If ToDecimal(U1.Field14) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field14), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field14) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field14), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box 10
 
@@ -335,16 +335,16 @@ Module Module_PrintForms
                         ' prints for every year.
                         If Utility.g_strYear < 2025 Then
                             oPrintRect.X = x + 305
-                            If ToDecimal(U1.Field15) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field15), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field15) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field15), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 10
                         End If
 
                         'Box 10(b) Number
                         oPrintRect.X = x + 405
-                        If ToDecimal(U1.Field16) > 0 Then
-                            C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field16), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        If ToDecimal(entry.Field16) > 0 Then
+                            C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field16), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         End If
                         '-Box  10(b) Number
 
@@ -354,35 +354,35 @@ Module Module_PrintForms
                             ' Boxes 11 to 14 sit at y + 333 and y + 348 on the "A-Original" copy,
                             ' and at y + 326 and y + 338 on the others.
                             oPrintRect.X = x + 305
-                            If ToDecimal(U1.Field17) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field17) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(entry.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 11
 
                             'Box 12
                             oPrintRect.X = x + 45 + (460)
                             ' Boxes 12 and 14 sit at x + 505, which is the 460 added to the left
                             ' margin of 45.
-                            If ToDecimal(U1.Field19) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field19) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 12
                             'Box 13
                             oPrintRect.Y = y + 348 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If ToDecimal(U1.Field20) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field20) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(entry.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 13
 
                             'Box 14
                             oPrintRect.X = x + 45 + (460)
-                            If ToDecimal(U1.Field23) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 14
 
@@ -390,34 +390,34 @@ Module Module_PrintForms
                             'Box 11
                             oPrintRect.Y = y + 326 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If ToDecimal(U1.Field17) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field17) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field17), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(entry.Field18, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 11
 
                             'Box 12
                             oPrintRect.X = x + 45 + (460)
-                            If ToDecimal(U1.Field19) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field19) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field19), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 12
 
                             'Box 13
                             oPrintRect.Y = y + 338 + (RowInc * i)
                             oPrintRect.X = x + 305
-                            If ToDecimal(U1.Field20) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field20) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field20), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             oPrintRect.X = x + 405
-                            C1PdfDocument1.DrawString(U1.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            C1PdfDocument1.DrawString(entry.Field21, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             '-Box 13
 
                             'Box 14
                             oPrintRect.X = x + 45 + (460)
-                            If ToDecimal(U1.Field23) > 0 Then
-                                C1PdfDocument1.DrawString(Format(ToDecimal(U1.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                            If ToDecimal(entry.Field23) > 0 Then
+                                C1PdfDocument1.DrawString(Format(ToDecimal(entry.Field23), "#,###.00"), myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                             End If
                             '-Box 14
                         End If
@@ -426,7 +426,7 @@ Module Module_PrintForms
                         oPrintRect.Y = y + 305 + (RowInc * i)
                         oPrintRect.X = x + 45 + (205)
                         ' Only the value "Y" is printed. Anything else leaves box 15 blank.
-                        BoxName = U1.Field8
+                        BoxName = entry.Field8
                         C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         '-Box 15
 
@@ -435,11 +435,11 @@ Module Module_PrintForms
                         ' The vendor's own ID goes in the footer at x + 45. On the "A-Original"
                         ' copy this is the same row as box 11.
                         oPrintRect.Y = y + 333 + (RowInc * i)
-                        C1PdfDocument1.DrawString(U2.VendorID, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
+                        C1PdfDocument1.DrawString(vendor.VendorID, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
                         oPrintRect.X = x + 45 + (205)
                         ' The label prints only when the return was stored as the vendor copy and
                         ' ReportCFlag is on, which happens for the C copy and for Case Else.
-                        BoxName = U1.Field22
+                        BoxName = entry.Field22
                         If ReportCFlag Then C1PdfDocument1.DrawString(BoxName, myFont, System.Drawing.Brushes.Black, oPrintRect, strFormat)
 
                     End If
