@@ -50,8 +50,8 @@ Partial Module Module_PrintForms
         Dim securityManager As New WELSANOR.MainSecurityManager()
         Dim obj As Object
         Dim obj2 As Main_Vendors
-        Dim abc As String
-        Dim abc1 As String
+        Dim street As String
+        Dim room As String
         Dim intCounter As Integer = 0
 
         ' Form_Print1099 disposes these after the PDF is saved.
@@ -79,9 +79,9 @@ Partial Module Module_PrintForms
                 obj = dbContext.Main_1099.Where(Function(f) f.Id.Equals(lngId1099)).First()
                 If Not obj Is Nothing Then
                     Dim id As String = obj.VendorID.ToString()
-                    ' abc and abc1 are cleared for each record before the address calls use them.
-                    abc = String.Empty
-                    abc1 = String.Empty
+                    ' street and room are cleared for each record before the address calls use them.
+                    street = String.Empty
+                    room = String.Empty
                     ' The vendor is looked up by the 1099 record's VendorID, converted to a
                     ' string.
                     obj2 = dbContext.Main_Vendors.Where(Function(v) v.Id.Equals(id)).FirstOrDefault()
@@ -131,13 +131,13 @@ Partial Module Module_PrintForms
                         End If
                         ' The payer's address lines are split into the two parts drawn at x + 45
                         ' and x + 195 on the same row.
-                        RetrieveRoomFromAddressLine(abc, abc1, CStr(ht_company.Item(3)), CStr(ht_company.Item(4)))
+                        RetrieveRoomFromAddressLine(street, room, CStr(ht_company.Item(3)), CStr(ht_company.Item(4)))
                         rect.X = x + 45
                         rect.Y = y + 75 + yDistance * intCounter
-                        C1PdfDocument1.DrawString(abc, f12, Brushes.Black, rect, printPDFFormat)
+                        C1PdfDocument1.DrawString(street, f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.X = x + 195
-                        C1PdfDocument1.DrawString(abc1, f12, Brushes.Black, rect, printPDFFormat)
+                        C1PdfDocument1.DrawString(room, f12, Brushes.Black, rect, printPDFFormat)
 
                         If fPrintPaperA Then
                             rect.Y = y + 88 + yDistance * intCounter
@@ -224,12 +224,12 @@ Partial Module Module_PrintForms
 
                         ' The recipient's address uses the same split, but the second part is
                         ' drawn at x + 228.
-                        RetrieveRoomFromAddressLine(abc, abc1, obj2.Main_AddressInfo.Address1, obj2.Main_AddressInfo.Address2)
+                        RetrieveRoomFromAddressLine(street, room, obj2.Main_AddressInfo.Address1, obj2.Main_AddressInfo.Address2)
                         rect.Y = y + 213 + yDistance * intCounter
                         rect.X = x + 45
-                        C1PdfDocument1.DrawString(abc, f12, Brushes.Black, rect, printPDFFormat)
+                        C1PdfDocument1.DrawString(street, f12, Brushes.Black, rect, printPDFFormat)
                         rect.X = x + 228
-                        C1PdfDocument1.DrawString(abc1, f12, Brushes.Black, rect, printPDFFormat)
+                        C1PdfDocument1.DrawString(room, f12, Brushes.Black, rect, printPDFFormat)
 
                         rect.Y = y + 220 + yDistance * intCounter
                         rect.X = x + 305
