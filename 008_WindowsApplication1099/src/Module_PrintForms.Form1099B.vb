@@ -28,7 +28,7 @@ Partial Module Module_PrintForms
         Dim fillInfo As Boolean = False
         ' Only gates the "Account number" text. It is true for Copy B and for the branch with no
         ' background image.
-        Dim muted As Boolean = False
+        Dim showAccountNumber As Boolean = False
         Dim img As Image = Nothing
         ' The background is chosen by copy type and tax year. For a year with no matching case,
         ' img stays Nothing.
@@ -63,7 +63,7 @@ Partial Module Module_PrintForms
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             offsetY = 396
-            muted = True
+            showAccountNumber = True
             fillInfo = True
         ElseIf g_My1099Copy = "Copy 1-State/City/Local" Then
             Select Case g_strYear
@@ -100,11 +100,11 @@ Partial Module Module_PrintForms
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             offsetY = 396
-            muted = False
+            showAccountNumber = False
         Else
             offsetY = 396
             fillInfo = True
-            muted = True
+            showAccountNumber = True
         End If
         r = C1PdfDocument1.PageRectangle
         stf = New StringFormat
@@ -285,7 +285,7 @@ Partial Module Module_PrintForms
 
                         ms = ""
                         r.X = x + 253
-                        If muted Then
+                        If showAccountNumber Then
                             C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         End If
 
