@@ -94,14 +94,14 @@ Friend Class Form_1099_A
 
     Private Sub RetrieveInfomation()
         Try
-            Dim vComper As New Hashtable
-            Call Module_1099.RetrieveCompanyInfomation(vComper)
-            txtFederalID.Text = vComper.Item(0)
-            txtName.Text = vComper.Item(1)
-            txtAddress1.Text = vComper.Item(3)
-            txtAddress2.Text = vComper.Item(4)
-            txtAddress3.Text = vComper.Item(5) & ", " & vComper.Item(6) & " " & vComper.Item(7)
-            txtPhone.Text = vComper.Item(8)
+            Dim companyInfo As New Hashtable
+            Call Module_1099.RetrieveCompanyInfomation(companyInfo)
+            txtFederalID.Text = companyInfo.Item(0)
+            txtName.Text = companyInfo.Item(1)
+            txtAddress1.Text = companyInfo.Item(3)
+            txtAddress2.Text = companyInfo.Item(4)
+            txtAddress3.Text = companyInfo.Item(5) & ", " & companyInfo.Item(6) & " " & companyInfo.Item(7)
+            txtPhone.Text = companyInfo.Item(8)
 
             Dim vVendor As New Hashtable
             Call Module_1099.RetrieveVendorInfomation(vVendor)
