@@ -556,16 +556,16 @@ namespace TorsaVan
 
             string returnValue = "";
             bool go;
-            bool go1 = false;
-            bool go2 = false;
-            bool go3 = false;
-            bool go4 = false;
+            bool stateMatched = false;
+            bool wagesNext = false;
+            bool rateNext = false;
+            bool amountNext = false;
             go = false;
             string NodeName = "";
             string NodeName1 = "";
             XmlReaderSettings settings = new XmlReaderSettings();
             settings.IgnoreWhitespace = false;
-            ScheduleA940 testit = new ScheduleA940();
+            ScheduleA940 scheduleA = new ScheduleA940();
             using (XmlReader reader = XmlReader.Create(inputFile, settings))
             {
                 while (reader.Read())
@@ -588,45 +588,45 @@ namespace TorsaVan
                                         returnValue = reader.Value;
                                         if (NodeName1 == state)
                                         {
-                                            go1 = true;
-                                            testit.FUTAStateCd = NodeName1;
+                                            stateMatched = true;
+                                            scheduleA.FUTAStateCd = NodeName1;
                                         }
                                         NodeName = reader.Name;
                                     }
                                 }
 
-                                if (reader.Name == "TotalTaxableFUTAWagesAmt" && go1)
-                                    go2 = true;
+                                if (reader.Name == "TotalTaxableFUTAWagesAmt" && stateMatched)
+                                    wagesNext = true;
 
-                                if (reader.Name == "CreditReductionRt" && go1)
-                                    go3 = true;
+                                if (reader.Name == "CreditReductionRt" && stateMatched)
+                                    rateNext = true;
 
-                                if (reader.Name == "CreditReductionTotalAmt" && go1)
-                                    go4 = true;
+                                if (reader.Name == "CreditReductionTotalAmt" && stateMatched)
+                                    amountNext = true;
                             }
                             break;
                         case XmlNodeType.Text:
-                            if (page == 3 && go1)
+                            if (page == 3 && stateMatched)
                             {
 
-                                if (go2)
+                                if (wagesNext)
                                 {
-                                    testit.TotalTaxableFUTAWagesAmt = reader.Value;
-                                    go2 = false;
+                                    scheduleA.TotalTaxableFUTAWagesAmt = reader.Value;
+                                    wagesNext = false;
                                 }
-                                if (go3)
+                                if (rateNext)
                                 {
-                                    testit.CreditReductionRt = reader.Value;
-                                    go3 = false;
+                                    scheduleA.CreditReductionRt = reader.Value;
+                                    rateNext = false;
                                 }
-                                if (go4)
+                                if (amountNext)
                                 {
-                                    testit.CreditReductionAmt = reader.Value;
-                                    go4 = false;
+                                    scheduleA.CreditReductionAmt = reader.Value;
+                                    amountNext = false;
                                     // Credit reduction amount is taken as the last field of the
-                                    // matched state's group. Once it is read, go1 is cleared, so
+                                    // matched state's group. Once it is read, stateMatched is cleared, so
                                     // later groups for other states don't overwrite the result.
-                                    go1 = false;
+                                    stateMatched = false;
                                 }
                                 returnValue = reader.Value;
                             }
@@ -647,31 +647,31 @@ namespace TorsaVan
             decimal num1;
             // The three fields are assumed to start as empty strings in ScheduleA940. A null field
             // would throw on ToString before this check is reached.
-            string test3 = testit.TotalTaxableFUTAWagesAmt.ToString();
+            string test3 = scheduleA.TotalTaxableFUTAWagesAmt.ToString();
             if (test3 == "")
-                testit.TotalTaxableFUTAWagesAmt = "0.0";
+                scheduleA.TotalTaxableFUTAWagesAmt = "0.0";
             else
             {
                 // A stored value such as "1234.5" comes back as "1234.50". When a value is
                 // missing, the fallback text is "0.0" for amounts and "0.00" for the rate, and the
                 // rate is never reformatted.
                 num1 = Convert.ToDecimal(test3);
-                testit.TotalTaxableFUTAWagesAmt = num1.ToString("0.00");
+                scheduleA.TotalTaxableFUTAWagesAmt = num1.ToString("0.00");
                 test3 = "";
             }
-            test3 = testit.CreditReductionAmt.ToString();
+            test3 = scheduleA.CreditReductionAmt.ToString();
             if (test3 == "")
-                testit.CreditReductionAmt = "0.0";
+                scheduleA.CreditReductionAmt = "0.0";
             else
             {
                 num1 = Convert.ToDecimal(test3);
-                testit.CreditReductionAmt = num1.ToString("0.00");
+                scheduleA.CreditReductionAmt = num1.ToString("0.00");
                 test3 = "";
             }
-            test3 = testit.CreditReductionRt.ToString();
+            test3 = scheduleA.CreditReductionRt.ToString();
             if (test3 == "")
-                testit.CreditReductionRt = "0.00";
-            return testit;
+                scheduleA.CreditReductionRt = "0.00";
+            return scheduleA;
 
         }
 
