@@ -1157,7 +1157,7 @@ namespace TorsaVan
         public List<_943ScheduleA> get943ScheduleA(string inputFile, string NodeElement, int page)
         {
             List<_943ScheduleA> _943values = new List<_943ScheduleA>();
-            _943ScheduleA testit = new _943ScheduleA();
+            _943ScheduleA monthEntry = new _943ScheduleA();
             int month = 1;
             string state = "";
             string returnValue = "";
@@ -1180,13 +1180,13 @@ namespace TorsaVan
                                 if (reader.Name == "IRS943Month" + month.ToString())
                                 {
                                     newMonth = true;
-                                    testit.MonthCd = month.ToString();
+                                    monthEntry.MonthCd = month.ToString();
                                     // A self-closing month element has no end tag, so the month is
                                     // skipped here instead: it is not added to the list, and the
                                     // counter moves on so the next month can still match.
                                     if (reader.IsEmptyElement)
                                     {
-                                        testit = new _943ScheduleA();
+                                        monthEntry = new _943ScheduleA();
                                         newMonth = false;
                                         month++;
                                     }
@@ -1229,7 +1229,7 @@ namespace TorsaVan
                                     // The amount goes through Convert.ToDecimal with the current
                                     // culture, so a non-numeric or empty liability amount throws
                                     // here.
-                                    testit.TaxLiabilityAmt.Add(state, Convert.ToDecimal(reader.Value));
+                                    monthEntry.TaxLiabilityAmt.Add(state, Convert.ToDecimal(reader.Value));
                                     attributes = false;
                                     // Each month adds state keys to its TaxLiabilityAmt
                                     // dictionary. A second liability group for the same state
@@ -1250,8 +1250,8 @@ namespace TorsaVan
                             if (reader.Name == "IRS943Month" + month.ToString())
                             {
 
-                                _943values.Add(testit);
-                                testit = new _943ScheduleA();
+                                _943values.Add(monthEntry);
+                                monthEntry = new _943ScheduleA();
                                 newMonth = false;
                                 if (month == 12)
                                 {
