@@ -58,9 +58,9 @@ namespace TorsaVan
 
             // The sums use the current culture for parsing and ToString, so the decimal separator
             // depends on the machine's settings.
-            RETURN.e1099NEC_TotalFederalIncomeTaxWithheldAmt = _1099List.Select(i => decimal.TryParse(i.Field3, out decimal pD) ? pD : 0m).Sum().ToString();
-            RETURN.e1099NEC_TotalNonemployeeCompensationAmt = _1099List.Select(i => decimal.TryParse(i.Field2, out decimal Fi2) ? Fi2 : 0m).Sum().ToString();
-            RETURN.e1099NEC_TotalExcessParachutePaymentAmt = _1099List.Select(i => decimal.TryParse(i.Field4, out decimal Fi4) ? Fi4 : 0m).Sum().ToString();
+            RETURN.e1099NEC_TotalFederalIncomeTaxWithheldAmt = _1099List.Select(i => decimal.TryParse(i.Field3, out decimal field3) ? field3 : 0m).Sum().ToString();
+            RETURN.e1099NEC_TotalNonemployeeCompensationAmt = _1099List.Select(i => decimal.TryParse(i.Field2, out decimal field2) ? field2 : 0m).Sum().ToString();
+            RETURN.e1099NEC_TotalExcessParachutePaymentAmt = _1099List.Select(i => decimal.TryParse(i.Field4, out decimal field4) ? field4 : 0m).Sum().ToString();
 
             return RETURN;
         }
