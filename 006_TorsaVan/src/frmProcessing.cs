@@ -75,11 +75,11 @@ namespace TorsaVan
         /// </summary>
         internal static XMLutilities builderFor(string reportType)
         {
-            if (reportType == Constants.ReportType.FORM_CA941_LIST) return new XML941();
-            if (reportType == Constants.ReportType.FORM_CA940_EMP) return new XML940();
-            if (reportType == Constants.ReportType.FORM_CA941_EMP) return new XML943();
-            if (reportType == Constants.ReportType.FORM_CA940_LIST) return new XMLCA();
-            if (reportType == Constants.ReportType.FORM_CA941_EMP_SCH_B) return new XMLCADE7();
+            if (reportType == Constants.ReportType.FORM_941) return new XML941();
+            if (reportType == Constants.ReportType.FORM_940) return new XML940();
+            if (reportType == Constants.ReportType.FORM_943) return new XML943();
+            if (reportType == Constants.ReportType.FORM_DE9) return new XMLCA();
+            if (reportType == Constants.ReportType.FORM_DE7) return new XMLCADE7();
             return null;
         }
 

@@ -369,9 +369,9 @@ namespace TorsaVan
                             txtInfo.Focus();
                     }
 
-                    if (strReportType == Constants.ReportType.FORM_CA941_LIST ||
-                        strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B ||
-                        strReportType == Constants.ReportType.FORM_CA940_LIST)
+                    if (strReportType == Constants.ReportType.FORM_941 ||
+                        strReportType == Constants.ReportType.FORM_DE7 ||
+                        strReportType == Constants.ReportType.FORM_DE9)
                     {
                         // The control number only shows in the employer stage. m_Qtr.Substring(0,
                         // 1) takes the first character of the quarter, for example "3" from "3rd".
@@ -382,11 +382,11 @@ namespace TorsaVan
                             label10.Visible = true;
                             txtControl.Visible = true;
                             label10.Text = "UI Account No:";
-                            if (strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B)
+                            if (strReportType == Constants.ReportType.FORM_DE7)
                             {
                                 txtControl.Text = stu.getControlNumber941(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));
                             }
-                            if (strReportType == Constants.ReportType.FORM_CA940_LIST ||
+                            if (strReportType == Constants.ReportType.FORM_DE9 ||
                                 strReportType == Constants.ReportType.CASUTA940)
                             {
                                 txtControl.Text = stu.getControlNumber940(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));
@@ -428,8 +428,8 @@ namespace TorsaVan
                     cmbCompanyID.Text = comb.findID(businessList1, cmbCompanyName.SelectedItem.ToString());
                     fillTransmitter(cmbCompanyID.Text);
                     txtBusiness.Focus();
-                    if (strReportType == Constants.ReportType.FORM_CA941_LIST || strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B ||
-                        strReportType == Constants.ReportType.FORM_CA940_LIST)
+                    if (strReportType == Constants.ReportType.FORM_941 || strReportType == Constants.ReportType.FORM_DE7 ||
+                        strReportType == Constants.ReportType.FORM_DE9)
                     {
                         if (bPanelEmployer == true)
                         {
@@ -437,11 +437,11 @@ namespace TorsaVan
                             label10.Visible = true;
                             txtControl.Visible = true;
                             label10.Text = "UI Account No:";
-                            if (strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B)
+                            if (strReportType == Constants.ReportType.FORM_DE7)
                             {
                                 txtControl.Text = stu.getControlNumber941(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));
                             }
-                            if (strReportType == Constants.ReportType.FORM_CA940_LIST ||
+                            if (strReportType == Constants.ReportType.FORM_DE9 ||
                                 strReportType == Constants.ReportType.CASUTA940)
                             {
                                 txtControl.Text = stu.getControlNumber940(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));
@@ -791,9 +791,9 @@ namespace TorsaVan
             TransmitterToolTip();
             if (lblTransmitter.Visible == false)
             {
-                if (strReportType == Constants.ReportType.FORM_CA941_LIST ||
-                    strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B ||
-                    strReportType == Constants.ReportType.FORM_CA940_LIST)
+                if (strReportType == Constants.ReportType.FORM_941 ||
+                    strReportType == Constants.ReportType.FORM_DE7 ||
+                    strReportType == Constants.ReportType.FORM_DE9)
                 {
                     label10.Visible = true;
                 }
@@ -820,7 +820,7 @@ namespace TorsaVan
                 // Credential checks run only for these three report types. Any other type goes
                 // straight to the transmitter-selection step.
                 if (strReportType == Constants.ReportType.FORM_CALIFORNIA941 || strReportType == Constants.ReportType.FORM_CALIFORNIA941_SCH_B ||
-                    strReportType == Constants.ReportType.FORM_CA941_SCH_B)
+                    strReportType == Constants.ReportType.FORM_941_SCH_B)
                 {
                     bool bError = false;
                     // Signer mode needs name, signature PIN and phone; the title may be empty.
@@ -972,11 +972,11 @@ namespace TorsaVan
         private void btnAdd_Click(object sender, EventArgs e)
         {
             EmployerToolTip();
-            if (strReportType == Constants.ReportType.FORM_CA940_LIST) addCA();
-            if (strReportType == Constants.ReportType.FORM_CA941_LIST) add941();
-            if (strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B) addCADE7();
-            if (strReportType == Constants.ReportType.FORM_CA940_EMP) add940();
-            if (strReportType == Constants.ReportType.FORM_CA941_EMP) add943();
+            if (strReportType == Constants.ReportType.FORM_DE9) addCA();
+            if (strReportType == Constants.ReportType.FORM_941) add941();
+            if (strReportType == Constants.ReportType.FORM_DE7) addCADE7();
+            if (strReportType == Constants.ReportType.FORM_940) add940();
+            if (strReportType == Constants.ReportType.FORM_943) add943();
             cmbCompanyID.Focus();
 
         }
@@ -1414,12 +1414,12 @@ namespace TorsaVan
                 {
                     if (row.Selected == true)
                     {
-                        if (strReportType == Constants.ReportType.FORM_CA940_LIST || strReportType == Constants.ReportType.FORM_CA941_LIST)
+                        if (strReportType == Constants.ReportType.FORM_DE9 || strReportType == Constants.ReportType.FORM_941)
                             deleteCA(dataGridView1.Rows[row.Index].Cells[0].Value.ToString());
                         dataGridView1.Rows.RemoveAt(row.Index);
                         // The count drops only for the two CA list types, while the add routines
                         // raise it for a different set of types.
-                        if (strReportType == Constants.ReportType.FORM_CA940_LIST || strReportType == Constants.ReportType.FORM_CA941_LIST)
+                        if (strReportType == Constants.ReportType.FORM_DE9 || strReportType == Constants.ReportType.FORM_941)
                             companyCount--;
                     }
                 }
@@ -1532,8 +1532,8 @@ namespace TorsaVan
 
                 // Only the two 941 list types are tested here, so the nested 940 branch never runs
                 // from this handler.
-                if (strReportType == Constants.ReportType.FORM_CA941_LIST ||
-                    strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B)
+                if (strReportType == Constants.ReportType.FORM_941 ||
+                    strReportType == Constants.ReportType.FORM_DE7)
                 {
                     if (bPanelEmployer == true)
                     {
@@ -1541,11 +1541,11 @@ namespace TorsaVan
                         label10.Visible = true;
                         txtControl.Visible = true;
                         label10.Text = "UI Account No:";
-                        if (strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B)
+                        if (strReportType == Constants.ReportType.FORM_DE7)
                         {
                             txtControl.Text = stu.getControlNumber941(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));
                         }
-                        if (strReportType == Constants.ReportType.FORM_CA940_LIST ||
+                        if (strReportType == Constants.ReportType.FORM_DE9 ||
                             strReportType == Constants.ReportType.CASUTA940)
                         {
                             txtControl.Text = stu.getControlNumber940(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));
@@ -1580,7 +1580,7 @@ namespace TorsaVan
                 cmbCompanyID.Text = comb.findID(businessList1, cmbCompanyName.SelectedItem.ToString());
                 fillTransmitter(cmbCompanyID.Text);
                 txtBusiness.Focus();
-                if (strReportType == Constants.ReportType.FORM_CA941_LIST || strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B)
+                if (strReportType == Constants.ReportType.FORM_941 || strReportType == Constants.ReportType.FORM_DE7)
                 {
                     if (bPanelEmployer == true)
                     {
@@ -1588,11 +1588,11 @@ namespace TorsaVan
                         label10.Visible = true;
                         txtControl.Visible = true;
                         label10.Text = "UI Account No:";
-                        if (strReportType == Constants.ReportType.FORM_CA941_EMP_SCH_B)
+                        if (strReportType == Constants.ReportType.FORM_DE7)
                         {
                             txtControl.Text = stu.getControlNumber941(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));
                         }
-                        if (strReportType == Constants.ReportType.FORM_CA940_LIST ||
+                        if (strReportType == Constants.ReportType.FORM_DE9 ||
                             strReportType == Constants.ReportType.CASUTA940)
                         {
                             txtControl.Text = stu.getControlNumber940(cmbCompanyID.SelectedItem.ToString(), m_Year, m_Qtr.Substring(0, 1));

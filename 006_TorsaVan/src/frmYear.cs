@@ -18,11 +18,11 @@ namespace TorsaVan
         /// </summary>
         private static readonly KeyValuePair<string, string>[] reports =
         {
-            new KeyValuePair<string, string>("941 - Employer's quarterly federal tax return", Constants.ReportType.FORM_CA941_LIST),
-            new KeyValuePair<string, string>("940 - Employer's annual federal unemployment (FUTA) return", Constants.ReportType.FORM_CA940_EMP),
-            new KeyValuePair<string, string>("943 - Employer's annual federal tax return for agricultural employees", Constants.ReportType.FORM_CA941_EMP),
-            new KeyValuePair<string, string>("California DE9 - Quarterly contribution and wage report", Constants.ReportType.FORM_CA940_LIST),
-            new KeyValuePair<string, string>("California DE7 - Annual reconciliation return", Constants.ReportType.FORM_CA941_EMP_SCH_B),
+            new KeyValuePair<string, string>("941 - Employer's quarterly federal tax return", Constants.ReportType.FORM_941),
+            new KeyValuePair<string, string>("940 - Employer's annual federal unemployment (FUTA) return", Constants.ReportType.FORM_940),
+            new KeyValuePair<string, string>("943 - Employer's annual federal tax return for agricultural employees", Constants.ReportType.FORM_943),
+            new KeyValuePair<string, string>("California DE9 - Quarterly contribution and wage report", Constants.ReportType.FORM_DE9),
+            new KeyValuePair<string, string>("California DE7 - Annual reconciliation return", Constants.ReportType.FORM_DE7),
             new KeyValuePair<string, string>("1098/1099 - Original information returns", REPORT_1099),
             new KeyValuePair<string, string>("1099 - Corrected information return", REPORT_1099_CORRECTED)
         };

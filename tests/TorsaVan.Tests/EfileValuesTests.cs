@@ -31,7 +31,7 @@ namespace TorsaVan.Tests
         {
             string file = "";
             List<string> validComp = new List<string>();
-            frmProcessing.builderFor(Constants.ReportType.FORM_CA940_LIST)
+            frmProcessing.builderFor(Constants.ReportType.FORM_DE9)
                 .composeXML("1", EfileData.Year, "ACME", new List<string> { "ACME" }, ref file, new XMLutil().getPreparer(), ref validComp, "");
 
             string xml = FlatSingle(file);

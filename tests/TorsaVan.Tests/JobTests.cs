@@ -32,7 +32,7 @@ namespace TorsaVan.Tests
         {
             string file = "";
             List<string> validComp = new List<string>();
-            List<ErrorUtilities> errors = frmProcessing.builderFor(Constants.ReportType.FORM_CA940_LIST)
+            List<ErrorUtilities> errors = frmProcessing.builderFor(Constants.ReportType.FORM_DE9)
                 .composeXML("1", EfileData.Year, "ACME", new List<string> { "ACME" }, ref file, new XMLutil().getPreparer(), ref validComp, "");
 
             Assert.Empty(errors);
@@ -84,7 +84,7 @@ namespace TorsaVan.Tests
         [Fact]
         public void EmployerList_DeleteRemovesOnlyTheSelectedEmployer()
         {
-            using (frmTransmitter form = new frmTransmitter("3", EfileData.Year, "CA", Constants.ReportType.FORM_CA940_LIST))
+            using (frmTransmitter form = new frmTransmitter("3", EfileData.Year, "CA", Constants.ReportType.FORM_DE9))
             {
                 form.Show();
                 ComboBox company = Field<ComboBox>(form, "cmbCompanyID");
