@@ -374,8 +374,7 @@ namespace TorsaVan
             List<PayType> pay = new List<PayType>();
             MicrosoftAccess con_obj = new MicrosoftAccess();
             pay = con_obj.connectToPaytype(strCompId);
-            bool flag = false;
-            return flag;
+            return false;
         }
 
         /// <summary>

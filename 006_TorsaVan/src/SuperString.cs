@@ -21,8 +21,7 @@ namespace TorsaVan
 		[MethodImpl(MethodImplOptions.NoInlining)]
         public string Left(int length)
         {
-            string result = MyString.Substring(0, length);
-            return result;
+            return MyString.Substring(0, length);
         }
 		
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -30,15 +29,13 @@ namespace TorsaVan
         {
             // Takes the last length characters: for "ABCDEF" and 2 the start is 6 - 2 = 4, giving
             // "EF".
-            string result = MyString.Substring(MyString.Length - length, length);
-            return result;
+            return MyString.Substring(MyString.Length - length, length);
         }
 		
         [MethodImpl(MethodImplOptions.NoInlining)]
         public string Mid(int startIndex, int length)
         {
-            string result = MyString.Substring(startIndex, length);
-            return result;
+            return MyString.Substring(startIndex, length);
         }
 		
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -46,8 +43,7 @@ namespace TorsaVan
         {
             // Returns everything from startIndex to the end; startIndex equal to Length gives an
             // empty string.
-            string result = MyString.Substring(startIndex);
-            return result;
+            return MyString.Substring(startIndex);
         }
     }
 }

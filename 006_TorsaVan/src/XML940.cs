@@ -96,8 +96,7 @@ namespace TorsaVan
         }
         public bool validate940Company(string strCompId, ref List<ErrorUtilities> errorlist)
         {
-            bool isValid = true;
-            return isValid;
+            return true;
         }
 
         public override bool createNewXML()
