@@ -15,11 +15,11 @@ Partial Module Module_PrintForms
         ' corrected box of the second form is at y + 17 + 396 = y + 413.
         Dim vertical_size As Integer = 2
         Dim horizontal_size As Integer = 396
-        Dim dowork_1098 As Boolean = False
+        Dim drawCorrectedMark As Boolean = False
         Dim l_image As Image = Nothing
         ' The copy code picks the background form image for the tax year, and l_image is kept so
         ' every later page gets the same background. Only copy C and codes other than "1B" set
-        ' dowork_1098, so the corrected box is filled only on those copies.
+        ' drawCorrectedMark, so the corrected box is filled only on those copies.
         Select Case g_My1099Copy
             Case "1B"
                 Select Case g_strYear
@@ -43,9 +43,9 @@ Partial Module Module_PrintForms
                         l_image = My.Resources.f1098_c_20
                 End Select
                 C1PdfDocument1.DrawImage(l_image, C1PdfDocument1.PageRectangle)
-                dowork_1098 = True
+                drawCorrectedMark = True
             Case Else
-                dowork_1098 = True
+                drawCorrectedMark = True
         End Select
 
         Dim l_rect As RectangleF = C1PdfDocument1.PageRectangle
@@ -103,7 +103,7 @@ Partial Module Module_PrintForms
                         l_rect.Y = y + 17 + horizontal_size * l_int
                         l_rect.X = x + 173
                         sText = IIf(l_result_main.Corrected, "X", "")
-                        If dowork_1098 Then C1PdfDocument1.DrawString(sText, sFont, Brushes.Black, l_rect, sFormat)
+                        If drawCorrectedMark Then C1PdfDocument1.DrawString(sText, sFont, Brushes.Black, l_rect, sFormat)
                         l_rect.X = x + 231
                         sText = IIf(l_result_main.Corrected, "X", "")
                         C1PdfDocument1.DrawString(sText, sFont, Brushes.Black, l_rect, sFormat)
