@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports System.Data.Linq
 Imports System.Data.Linq.SqlClient
 Imports System.Linq
-Imports AME.Main
 Imports System.Data.Linq.Mapping
 Imports System.Reflection
 Imports System.Data.OleDb

@@ -1,4 +1,3 @@
-Imports CuteDB
 Imports System.Drawing.Printing
 Imports C1.C1Pdf
 Imports WindowsApplication_1099.WindowsApplication_1099

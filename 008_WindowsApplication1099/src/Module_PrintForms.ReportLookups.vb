@@ -1,8 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
 Imports C1.C1Report
-Imports WindowsApplication_1099.Module_CommonDatabaseFunctions
-Imports WindowsApplication_1099.Module_Logic
 
 Partial Module Module_PrintForms
 
