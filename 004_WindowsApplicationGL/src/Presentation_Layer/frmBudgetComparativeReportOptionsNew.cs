@@ -535,9 +535,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 if (costCountExist.Count == 0)
                 {
-                    List<BudgetTable> postgreSQLCount = budgetObj.FindAll(i => i.monthlyAmount != 0);
+                    List<BudgetTable> otherModeBudgets = budgetObj.FindAll(i => i.monthlyAmount != 0);
 
-                    if (postgreSQLCount.Count > 0)
+                    if (otherModeBudgets.Count > 0)
                     {
                         MessageBox.Show("When Select.Select Budget Setup is configured for Yearly Budget. It is necessary that the Yearly Budget has all the data entered. Some Accounts are currently configured for Month Budget and this will lead to discrepancy in the report.", "System Message",
                                 MessageBoxButtons.OK, MessageBoxIcon.Hand);
@@ -552,9 +552,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 if (costCountExist.Count == 0)
                 {
-                    List<BudgetTable> postgreSQLCount = budgetObj.FindAll(i => i.yearlyAmount != 0);
+                    List<BudgetTable> otherModeBudgets = budgetObj.FindAll(i => i.yearlyAmount != 0);
 
-                    if (postgreSQLCount.Count > 0)
+                    if (otherModeBudgets.Count > 0)
                     {
                         MessageBox.Show("When Select.Select Budget Setup is configured for Monthy Budget. It is necessary that the Monthly Budget has all the data entered. Some Accounts are currently configured for Yearly Budget and this will lead to discrepancy in the report.", "System Message",
                             MessageBoxButtons.OK, MessageBoxIcon.Hand);
