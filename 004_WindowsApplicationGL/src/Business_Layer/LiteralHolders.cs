@@ -290,7 +290,7 @@ namespace WindowsApplication_GL
         public const string BUSINESS_YEAR_END_DEFAULT = "12";
     }
 
-    static class EnumReportAzp
+    static class EnumReportPlaceholders
     {
         public const string ELEMENT_NAME = "\n";
     }

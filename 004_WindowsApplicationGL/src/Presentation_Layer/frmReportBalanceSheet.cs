@@ -419,7 +419,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 reportBSTable.deptStr = addressInfo.phone;
 
                 // A preparer equal to the element name placeholder is blanked on the cover sheet.
-                if (reportBSTable.preparedBy.Equals(EnumReportAzp.ELEMENT_NAME))
+                if (reportBSTable.preparedBy.Equals(EnumReportPlaceholders.ELEMENT_NAME))
                     reportBSTable.preparedBy = string.Empty;
 
                 if (reportBSTable.deptStr.Equals(string.Empty))
