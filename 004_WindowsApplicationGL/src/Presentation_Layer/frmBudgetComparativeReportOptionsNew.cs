@@ -288,7 +288,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     else
                     {
                         //Year End Close.
-                        if (glSetup.businessYearEnd.Equals("12"))
+                        if (glSetup.businessYearEnd.Equals(Globals.endDateDec31))
                         {
                             // With a December year end, a valid range must start and end in the
                             // same calendar year.
@@ -447,7 +447,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Year End Close Section
             int year = DateTime.Today.Year;
 
-            if (glSetup.businessYearEnd == "12")
+            if (glSetup.businessYearEnd == Globals.endDateDec31)
             {
                 if (userOptions.endDate.Value.Year == year)
                 {
@@ -513,7 +513,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             DateTime beginDateParam = convertToDateTime(dateStarting);
             DateTime endDateParam = convertToDateTime(dateEnding);
 
-            if (!glSetup.businessYearEnd.Equals("12"))
+            if (!glSetup.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 int bizFinancialMonth = Int32.Parse(glSetup.businessYearEnd);
                 // For a non-December year end, the budget query starts at the first day of the

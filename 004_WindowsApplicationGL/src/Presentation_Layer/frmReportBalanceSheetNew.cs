@@ -546,7 +546,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // A year end of "12" means a calendar year; any other value is parsed as the last
             // month of the fiscal year and must be a number or int.Parse throws.
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 options.startDate = new DateTime(options.endDate.Value.Year, 1, 1);
                 year = options.endDate.Value.Year;

@@ -332,7 +332,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // A business year end of "12" means the fiscal year is the calendar year, so it starts
             // on January 1 of the start date's year.
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 DateTime date = new DateTime(options.startDate.Value.Year, 1, 1);
                 acctOptions.startDate = date;
@@ -351,7 +351,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             acctOptions.endDate = options.endDate;
 
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 if (options.idDept == -2)
                 {

@@ -112,7 +112,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // A value of "12" means the year ends in December, so the financial year starts on 1
             // January of the start date's year. Any other value is parsed as the closing month,
             // and the year starts the month after it.
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 newOptions.startDate = new DateTime(options.startDate.Value.Year, 1, 1);
             }
@@ -267,7 +267,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // The opening-balance path treats "0" and "12" as a calendar year. The data-loading
             // path in initData treats "12" that way, and parses "0" as month 0, which gives start
             // month 1 and so the same 1 January start.
-            if (glSetUp.businessYearEnd.Equals("0") || glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals("0") || glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 StartDate = new DateTime(options.startDate.Value.Year, 1, 1);
 

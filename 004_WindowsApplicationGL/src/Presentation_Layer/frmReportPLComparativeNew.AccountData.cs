@@ -210,7 +210,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Compares the raw setting string, so a value such as "012" goes to the fiscal branch
             // even though int.Parse reads it as 12.
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 openingBalance = getOpeningBalancesFromMaster(begInventory.idChartOfAccounts, options.startDate.Value.Year, options.idDept);
                 if (options.startDate.Value.Month == 1) // Current Year
@@ -268,7 +268,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             begInventory.currPeriodAmt = res;
 
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
 
                 DateTime endInventoryStartDate = (DateTime)options.startDate;
@@ -350,7 +350,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             decimal openingBalance = 0;
 
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 openingBalance = getOpeningBalancesFromMaster(begInventory.idChartOfAccounts, previousYearDate.startDate.Value.Year, options.idDept);
 
@@ -404,7 +404,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             }
             begInventory.priorYearCurrAmt = res;
 
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 DateTime endInventoryStartDate = previousYearDate.startDate.Value;
                 var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);

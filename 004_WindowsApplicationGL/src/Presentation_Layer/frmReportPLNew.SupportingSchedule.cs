@@ -307,7 +307,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Jan Dec
 
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 // For a December year end, starting on January 1 means the opening balance alone
                 // is the beginning inventory. A later start adds the entries from January 1
@@ -397,7 +397,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             endingInventory.accountName = "      " + inventoryYTD.accountName;
             endingInventory.accountNumber = inventoryYTD.accountNumber;
 
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 DateTime dtEndingStart = options.startDate.Value;
                 // Ending inventory reads the general year-to-date entry list, not

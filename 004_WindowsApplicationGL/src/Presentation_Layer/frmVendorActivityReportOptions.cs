@@ -302,7 +302,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // With a December business year end, only an end date in the current year Y is tested.
             // It passes when the last close is in Y or Y-1. Any other end year falls through and
             // returns true.
-            if (glSetup.businessYearEnd == "12")
+            if (glSetup.businessYearEnd == Globals.endDateDec31)
             {
                 if ((int)userOptions.endDate.Value.Year == todayYear)
                 {

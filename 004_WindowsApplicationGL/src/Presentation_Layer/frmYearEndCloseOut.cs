@@ -225,7 +225,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             deleteAllRowsFromGrid(grdAccounts);
             
             //if the business year end is in dec, then calculate closeout total for jan 1 to selecteddate
-            if (glSetup.businessYearEnd.Equals("12"))
+            if (glSetup.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 opt.startDate = new DateTime(selectedDate.Year, 1, 1);
                 // DaysInMonth gives the last day of the selected month, so February in a leap year
@@ -723,7 +723,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             int closingYear = 0;
 
             //run query when user select the months end and year 
-            if (glSetup.businessYearEnd.Equals("12"))
+            if (glSetup.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 opt.startDate = new DateTime(selectedDate.Year, 1, 1);
                 opt.endDate = new DateTime(selectedDate.Year, selectedDate.Month, DateTime.DaysInMonth(selectedDate.Year, selectedDate.Month));
@@ -792,7 +792,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             int closingYear = 0;
 
             //run query when user select the months end and year 
-            if (glSetup.businessYearEnd.Equals("12"))
+            if (glSetup.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 opt.startDate = new DateTime(selectedDate.Year, 1, 1);
                 opt.endDate = new DateTime(selectedDate.Year, selectedDate.Month, DateTime.DaysInMonth(selectedDate.Year, selectedDate.Month));
