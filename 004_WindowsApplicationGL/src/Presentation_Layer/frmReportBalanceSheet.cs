@@ -140,7 +140,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Any account of type 9 sets beginningInventory to 9. buildDataForBSReport then leaves
             // profit and loss opening balances out of net profit or loss.
-            ChartOfAccountsTable coa = coas.Find(i => i.accountType == 9);
+            ChartOfAccountsTable coa = coas.Find(i => i.accountType == (int)chartOfAccounts.inventoryBegin);
 
             if (coa != null)
                 beginningInventory = 9;

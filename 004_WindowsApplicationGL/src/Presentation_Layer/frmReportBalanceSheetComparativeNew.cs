@@ -1534,7 +1534,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // The account with accountType 9 is stored as beginningInventory. Its opening balance
             // is left out of the current-year and prior-year net profit or loss.
-            ChartOfAccountsTable account = coas.Find(i => i.accountType == 9);
+            ChartOfAccountsTable account = coas.Find(i => i.accountType == (int)chartOfAccounts.inventoryBegin);
             if (account != null)
             {
                 beginningInventory = account.id;

@@ -141,7 +141,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initData()
         {
             coas = glc.populateChartOfAccounts();
-            ChartOfAccountsTable beginningInv = coas.Find(x => x.accountType == 9);
+            ChartOfAccountsTable beginningInv = coas.Find(x => x.accountType == (int)chartOfAccounts.inventoryBegin);
             if (beginningInv != null)
             {
                 beginningInventory = beginningInv.id;

@@ -188,7 +188,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             begInvItem.ytdAmountStr = "0.00";
             begInvItem.ytdBudgetAmountStr = "0.00";
             begInvItem.ytdBudgetVarianceAmountStr = "0.00";
-            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.accountType == 8);
+            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.accountType == (int)chartOfAccounts.inventory);
             if (invRelatedAccount != null)
                 begInvItem.accountNumber = invRelatedAccount.accountNumber;
             else
@@ -216,7 +216,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             endInvItem.ytdAmountStr = "0.00";
             endInvItem.ytdBudgetAmountStr = "0.00";
             endInvItem.ytdBudgetVarianceAmountStr = "0.00";
-            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.accountType == 8);
+            ChartOfAccountsTable invRelatedAccount = coas.Find(item => item.accountType == (int)chartOfAccounts.inventory);
             if (invRelatedAccount != null)
                 endInvItem.accountNumber = invRelatedAccount.accountNumber;
             else

@@ -120,7 +120,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Type 9 accounts take no opening balance here; the revenue and expense overload below
             // also skips type 10.
-            if (acct.accountType != 9) sum += getOpeningBalancesFromMaster(acct.id, year, idDept);
+            if (acct.accountType != (int)chartOfAccounts.inventoryBegin) sum += getOpeningBalancesFromMaster(acct.id, year, idDept);
 
             return sum;
 		}
@@ -130,7 +130,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		private decimal setAmountTotals(ChartOfAccountsTable acct, List<ReportPLComparativeTable> acctEntries, ReportOptions options)
 		{
 			decimal sum = glEntries(acct, acctEntries);
-			if (acct.accountType != 9 && acct.accountType != 10) sum += getOpeningBalancesFromMaster(acct.id, options.endDate.Value.Year, options.idDept);
+			if (acct.accountType != (int)chartOfAccounts.inventoryBegin && acct.accountType != (int)chartOfAccounts.inventoryEnd) sum += getOpeningBalancesFromMaster(acct.id, options.endDate.Value.Year, options.idDept);
 
 			return sum;
 

@@ -443,7 +443,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal total = glEntries(acct, acctEntries);
 
             // Type 9 accounts get only their ledger movements, without a master opening balance.
-            if (acct.accountType != 9)
+            if (acct.accountType != (int)chartOfAccounts.inventoryBegin)
                 total += getOpeningBalancesFromMaster(acct.id, year, idDept);
 
             return total;
@@ -453,7 +453,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             decimal total = glEntries(acct, acctEntries);
 
-            if (acct.accountType != 9)
+            if (acct.accountType != (int)chartOfAccounts.inventoryBegin)
                 total += getOpeningBalancesFromMaster(acct.id, options.endDate.Value.Year, options.idDept);
 
             return total;

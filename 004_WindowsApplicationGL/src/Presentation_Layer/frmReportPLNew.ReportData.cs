@@ -513,7 +513,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             decimal amount = glEntries(coa, fromToColumnEntries);
             // Accounts of type 9 get no opening balance from master added.
-            if (coa.accountType != 9)
+            if (coa.accountType != (int)chartOfAccounts.inventoryBegin)
                 amount += getOpeningBalancesFromMaster(coa.id);
             if (glSetUp.truncateCentsOnBalanceSheet == true)
                 amount = Math.Round(amount, 0);
@@ -526,7 +526,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private decimal ytdColumn(ChartOfAccountsTable coa, List<ReportPLTable> ytdColumnEntries)
         {
             decimal amount = glEntries(coa, ytdColumnEntries);
-            if (coa.accountType != 9)
+            if (coa.accountType != (int)chartOfAccounts.inventoryBegin)
                 amount += getOpeningBalancesFromMaster(coa.id);
             if (glSetUp.truncateCentsOnBalanceSheet == true)
                 amount = Math.Round(amount, 0);
