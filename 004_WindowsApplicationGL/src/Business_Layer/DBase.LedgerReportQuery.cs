@@ -20,7 +20,7 @@ namespace WindowsApplication_GL.Business_Layer
 			List<object> list = new List<object>();
 			try
 			{
-				MyDatabaseContext myDatabaseContext = (MyDatabaseContext)(dbMyDB = new MyDatabaseContext(strConnString));
+				MyDatabaseContext myDatabaseContext = dbMyDB = new MyDatabaseContext(strConnString);
 				// Rows are only read here, so change tracking is turned off.
 				myDatabaseContext.ObjectTrackingEnabled = false;
 				Table<GL_Ledger> iDDS = dbMyDB.GL_Ledger;

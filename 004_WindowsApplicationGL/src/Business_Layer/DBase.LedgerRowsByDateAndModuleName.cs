@@ -41,7 +41,7 @@ namespace WindowsApplication_GL.Business_Layer
                     or.TotalAmount = new Decimal?(l.TotalAmount.Value);
                     or.VendorItemDesc = l.VendorItemDesc;
                     or.AdditionalEntryDesc = l.AdditionalEntryDesc;
-                    or.Id = (long)l.Id;
+                    or.Id = l.Id;
                     if (l.EntryDate.HasValue)
                         or.EntryDate = new DateTime?(l.EntryDate.Value);
                     if (l.IdVendor.HasValue)

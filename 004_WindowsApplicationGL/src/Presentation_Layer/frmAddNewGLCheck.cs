@@ -415,7 +415,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             acctBalance = glEntries.Sum(p => p.debitAmount - p.creditAmount);
 
             // Gets the opening balance for the starting date year;
-            openingBalance = glc.populateOpeningBalance((int)options.startDate.Value.Year, idCOA, 0);
+            openingBalance = glc.populateOpeningBalance(options.startDate.Value.Year, idCOA, 0);
             // Add it to the account balance;
             acctBalance = acctBalance + openingBalance;
 

@@ -541,7 +541,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void dateStarting_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (e.KeyChar == (char)((Keys)Keys.Return))
+            if (e.KeyChar == (char)Keys.Return)
             {
                 setEndOfMonthDate();
                 SendKeys.Send("{TAB}");
@@ -558,7 +558,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void dateEnding_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (e.KeyChar == (char)((Keys)Keys.Return))
+            if (e.KeyChar == (char)Keys.Return)
             {
                 SendKeys.Send("{TAB}");
                 e.Handled = true;
@@ -567,7 +567,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void cmbCashAcctNumber_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (e.KeyChar == (char)((Keys)Keys.Return))
+            if (e.KeyChar == (char)Keys.Return)
             {
                 // Return is consumed before validation. On an unknown account the focus stays put
                 // and no Tab is sent.
@@ -658,7 +658,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void cmbBeginCashAcct_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (e.KeyChar == (char)((Keys)Keys.Return))
+            if (e.KeyChar == (char)Keys.Return)
             {
                 e.Handled = true;
                 if (accountEntryFound(cmbBeginCashAcct.Text))
@@ -681,7 +681,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private void cmbEndCashAcct_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (e.KeyChar == (char)((Keys)Keys.Return))
+            if (e.KeyChar == (char)Keys.Return)
             {
                 e.Handled = true;
                 if (accountEntryFound(cmbEndCashAcct.Text))

@@ -226,7 +226,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                         // Example: an opening balance of 1,000 plus 250 of activity from 1 January
                         // to the day before the start gives a beginning inventory of 1,250.
-                        res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                        res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                     }
                 }
                 else
@@ -235,7 +235,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
                     var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
                     
-                    res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                    res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
             }
             else
@@ -255,7 +255,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         DateTime begInventoryStartDate = startFisYear;
                         DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
                         var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
-                        res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                        res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                     }
                 }
                 else
@@ -263,7 +263,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime begInventoryStartDate = startFisYear;
                     DateTime begInventoryEndDate = options.startDate.Value.AddDays(-1);
                     var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
-                    res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                    res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
             }
             begInventory.currPeriodAmt = res;
@@ -276,13 +276,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // Ending inventory is all account activity from the start date onward minus
                 // beginning inventory, so it depends on begInventory.currPeriodAmt having been set
                 // above.
-                res = (decimal)result.Sum(z => z.currPeriodAmt) - begInventory.currPeriodAmt;
+                res = result.Sum(z => z.currPeriodAmt) - begInventory.currPeriodAmt;
             }
             else
             {
                 DateTime endInventoryStartDate = (DateTime)options.startDate;
                 var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);
-                res = (decimal)result.Sum(z => z.currPeriodAmt) - begInventory.currPeriodAmt;
+                res = result.Sum(z => z.currPeriodAmt) - begInventory.currPeriodAmt;
             }
             endInventory.currPeriodAmt = res;
         }
@@ -309,7 +309,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                                                                   DateTime.DaysInMonth(options.startDate.Value.Year, options.startDate.Value.Month - 1));
                     var temp = allInventoryAccountsData.FindAll(z => z.entryDate >= inventoryStartDate && z.entryDate <= inventoryEndDate);
                     // Each row adds balanceAmt minus ytdAmt rather than currPeriodAmt.
-                    result = openingBalance + (decimal)temp.Sum(z => z.balanceAmt - z.ytdAmt);
+                    result = openingBalance + temp.Sum(z => z.balanceAmt - z.ytdAmt);
                 }
 
             }
@@ -319,7 +319,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                  var temp = allAccountsData.FindAll(z => z.entryDate >= inventoryStartDate);
                 // Ending inventory subtracts the opening balance from the activity total.
-                result = (decimal)temp.Sum(z => z.currPeriodAmt) + -1 * openingBalance; ;
+                result = temp.Sum(z => z.currPeriodAmt) + -1 * openingBalance; ;
             }
             return result;
         }
@@ -363,7 +363,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         DateTime begInventoryStartDate = new DateTime((previousYearDate.startDate.Value.Year), 1, 1);
                         DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
                         var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
-                        res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                        res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                     }
                 }
                 else
@@ -371,7 +371,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime begInventoryStartDate = new DateTime((previousYearDate.startDate.Value.Year), 1, 1);
                     DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
                     var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
-                    res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                    res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
             }
             else
@@ -391,7 +391,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                         DateTime begInventoryStartDate = startFisYear;
                         DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
                         var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
-                        res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                        res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                     }
                 }
                 else
@@ -399,7 +399,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime begInventoryStartDate = startFisYear;
                     DateTime begInventoryEndDate = previousYearDate.startDate.Value.AddDays(-1);
                     var result = allInventoryAccountsData.FindAll(z => z.entryDate >= begInventoryStartDate && z.entryDate <= begInventoryEndDate);
-                    res = (decimal)result.Sum(z => z.currPeriodAmt) + openingBalance;
+                    res = result.Sum(z => z.currPeriodAmt) + openingBalance;
                 }
             }
             begInventory.priorYearCurrAmt = res;
@@ -409,13 +409,13 @@ namespace WindowsApplication_GL.Presentation_Layer
                 DateTime endInventoryStartDate = previousYearDate.startDate.Value;
                 var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);
                 // Depends on begInventory.priorYearCurrAmt being set just above.
-                res = (decimal)result.Sum(z => z.currPeriodAmt) - begInventory.priorYearCurrAmt;
+                res = result.Sum(z => z.currPeriodAmt) - begInventory.priorYearCurrAmt;
             }
             else
             {
                 DateTime endInventoryStartDate = previousYearDate.startDate.Value;
                 var result = allAccountsData.FindAll(z => z.entryDate >= endInventoryStartDate);
-                res = (decimal)result.Sum(z => z.currPeriodAmt) - begInventory.priorYearCurrAmt;
+                res = result.Sum(z => z.currPeriodAmt) - begInventory.priorYearCurrAmt;
             }
             endInventory.priorYearCurrAmt = res;
         }
@@ -444,7 +444,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     DateTime inventoryEndDate = new DateTime(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1,
                                                                   DateTime.DaysInMonth(changeDate.startDate.Value.Year, changeDate.startDate.Value.Month - 1));
                     var temp = allInventoryAccountsData.FindAll(z => z.entryDate >= inventoryStartDate && z.entryDate <= inventoryEndDate);
-                    result = openingBalance + (decimal)temp.Sum(z => z.balanceAmt - z.ytdAmt);
+                    result = openingBalance + temp.Sum(z => z.balanceAmt - z.ytdAmt);
                 }
 
             }
@@ -453,7 +453,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // get for start of period to end...
                 var temp = allAccountsData.FindAll(z => z.entryDate >= inventoryStartDate);
                 // Sums priorYearCurrAmt for each row rather than currPeriodAmt.
-                result = (decimal)temp.Sum(z => z.priorYearCurrAmt) + -1 * openingBalance; 
+                result = temp.Sum(z => z.priorYearCurrAmt) + -1 * openingBalance; 
             }
 
             return result;

@@ -336,8 +336,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (entry != null)
             {
-                idMaster = (long)entry.id;
-                bal = (decimal)entry.openingBalance;
+                idMaster = entry.id;
+                bal = entry.openingBalance;
             }
             else
                 idMaster = 0;
@@ -377,8 +377,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (entry != null)
             {
-                idMaster = (long)entry.id;
-                bal = (decimal)entry.openingBalance;
+                idMaster = entry.id;
+                bal = entry.openingBalance;
             }
             else
                 idMaster = 0;

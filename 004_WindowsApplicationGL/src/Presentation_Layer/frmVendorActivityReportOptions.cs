@@ -304,13 +304,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             // returns true.
             if (glSetup.businessYearEnd == Globals.endDateDec31)
             {
-                if ((int)userOptions.endDate.Value.Year == todayYear)
+                if (userOptions.endDate.Value.Year == todayYear)
                 {
                     //user is inquiring for this year.
-                    if ((int)userOptions.endDate.Value.Year == (int)glYearEndClose.date.Value.Year)
+                    if (userOptions.endDate.Value.Year == glYearEndClose.date.Value.Year)
                         return true;
 
-                    if ((int)userOptions.endDate.Value.Year - 1 == (int)glYearEndClose.date.Value.Year)
+                    if (userOptions.endDate.Value.Year - 1 == glYearEndClose.date.Value.Year)
                         return true;
 
                     return false;
