@@ -212,8 +212,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             year = ((DateTime)date.Value).Year;
             month = ((DateTime)date.Value).Month;
             day = ((DateTime)date.Value).Day;
-            DateTime d = new DateTime(year, month, day);
-            return d;
+            return new DateTime(year, month, day);
         }
         private bool isTheDateInvalid()
         {
@@ -483,18 +482,15 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
         private int CheckForAPUnpostedEntries()
         {
-            int result = glc.APEntriesNotPostedToGL();
-            return result;
+            return glc.APEntriesNotPostedToGL();
         }
         private int CheckForARUnpostedEntries()
         {
-            int result = glc.AREntriesNotPostedToGL();
-            return result;
+            return glc.AREntriesNotPostedToGL();
         }
         private int CheckForPRUnpostedEntries()
         {
-            int result = glc.PREntriesNotPostedToGL();
-            return result;
+            return glc.PREntriesNotPostedToGL();
         }
 
         #region Events

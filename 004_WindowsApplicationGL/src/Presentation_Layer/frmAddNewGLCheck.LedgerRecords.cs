@@ -312,8 +312,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         [MethodImpl(MethodImplOptions.NoInlining)]
         private List<LedgerDetailsTable> createLedgerDetailsEntry(long idLedger)
         {
-            List<LedgerDetailsTable> ledgerDetails = getDataFromGrid(grdDebit, idLedger);
-            return ledgerDetails;
+            return getDataFromGrid(grdDebit, idLedger);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -334,8 +333,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         [MethodImpl(MethodImplOptions.NoInlining)]
         private MainCheckingAccountsTable createMainChekingAccountEntry()
         {
-            MainCheckingAccountsTable checkingAccount = getCheckingAccountDataFromForm();
-            return checkingAccount;
+            return getCheckingAccountDataFromForm();
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]

@@ -525,8 +525,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         #region Save and Update Entries
         private LedgerTable createLedgerEntry()
         {
-            LedgerTable ledgerTbl = getDataFromForm();
-            return ledgerTbl;
+            return getDataFromForm();
         }
 
         /// <summary>
@@ -569,8 +568,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private MainCheckingAccountsTable createMainChekingAccountEntry()
         {
-            MainCheckingAccountsTable mainCheckingAccount = getCheckingAccountDataFromForm();
-            return mainCheckingAccount;
+            return getCheckingAccountDataFromForm();
         }
         #endregion
 

@@ -497,20 +497,17 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private int CheckForAPUnpostedEntries()
         {
-            int numEntries = glc.APEntriesNotPostedToGL();
-            return numEntries;
+            return glc.APEntriesNotPostedToGL();
         }
 
         private int CheckForARUnpostedEntries()
         {
-            int numEntries = glc.AREntriesNotPostedToGL();
-            return numEntries;
+            return glc.AREntriesNotPostedToGL();
         }
 
         private int CheckForPRUnpostedEntries()
         {
-            int numEntries = glc.PREntriesNotPostedToGL();
-            return numEntries;
+            return glc.PREntriesNotPostedToGL();
         }
 
         #endregion

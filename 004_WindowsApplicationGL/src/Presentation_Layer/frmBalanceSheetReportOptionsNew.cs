@@ -508,8 +508,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// <returns>The number of Payroll unposted entries</returns>
         private int CheckForPRUnpostedEntries()
         {
-            int lastYearUnpostedEntries = glc.PREntriesNotPostedToGL();
-            return lastYearUnpostedEntries;
+            return glc.PREntriesNotPostedToGL();
         }
 
         #endregion

@@ -769,20 +769,17 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private int CheckForAPUnpostedEntries()
         {
-            int entriesNotPosted = glc.APEntriesNotPostedToGL();
-            return entriesNotPosted;
+            return glc.APEntriesNotPostedToGL();
         }
 
         private int CheckForARUnpostedEntries()
         {
-            int arEntriesNotPosted = glc.AREntriesNotPostedToGL();
-            return arEntriesNotPosted;
+            return glc.AREntriesNotPostedToGL();
         }
 
         private int CheckForPRUnpostedEntries()
         {
-            int prEntriesNotPosted = glc.PREntriesNotPostedToGL();
-            return prEntriesNotPosted;
+            return glc.PREntriesNotPostedToGL();
         }
 
         private void btnCancel_Click(System.Object sender, System.EventArgs e)

@@ -275,20 +275,17 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private int CheckForAPUnpostedEntries()
         {
-            int countAPEntriesNotPostedToGL = glc.APEntriesNotPostedToGL();
-            return countAPEntriesNotPostedToGL;
+            return glc.APEntriesNotPostedToGL();
         }
 
         private int CheckForARUnpostedEntries()
         {
-            int countAREntriesNotPostedToGL = glc.AREntriesNotPostedToGL();
-            return countAREntriesNotPostedToGL;
+            return glc.AREntriesNotPostedToGL();
         }
 
         private int CheckForPRUnpostedEntries()
         {
-            int countPREntriesNotPostedToGL = glc.PREntriesNotPostedToGL();            
-            return countPREntriesNotPostedToGL;
+            return glc.PREntriesNotPostedToGL();
         }
         //Util INTERMOD END
 

@@ -904,8 +904,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         *******************************************/
         private int CheckForAPUnpostedEntries()
         {
-            int count = glc.APEntriesNotPostedToGL();
-            return count;
+            return glc.APEntriesNotPostedToGL();
         }
 
         /***********************************************
@@ -913,8 +912,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         ***********************************************/
         private int CheckForARUnpostedEntries()
         {
-            int count = glc.AREntriesNotPostedToGL();
-            return count;
+            return glc.AREntriesNotPostedToGL();
         }
 
 
@@ -923,8 +921,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         ************************************************/
         private int CheckForPRUnpostedEntries()
         {
-            int count = glc.PREntriesNotPostedToGL();
-            return count;
+            return glc.PREntriesNotPostedToGL();
         }
 
 

@@ -413,8 +413,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         //open selected form, else return null
         private Form winformOpen(String formName)
         {
-            Form  openWinform = Application.OpenForms[formName];
-            return openWinform;
+            return Application.OpenForms[formName];
         }
 
         /// <summary>

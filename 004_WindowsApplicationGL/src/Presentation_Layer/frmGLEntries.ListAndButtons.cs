@@ -85,8 +85,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private Form winformOpen(string formName)
         {
-            Form form = Application.OpenForms[formName];
-            return form;
+            return Application.OpenForms[formName];
         }
 
 

@@ -82,8 +82,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         Form winformOpen(string formName)
         {
-            Form theForm = Application.OpenForms[formName];
-            return theForm;
+            return Application.OpenForms[formName];
         }
 
         private void btnAdd_Click(object sender, EventArgs e)

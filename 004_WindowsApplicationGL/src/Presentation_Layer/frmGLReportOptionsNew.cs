@@ -890,20 +890,17 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private int CheckForAPUnpostedEntries()
         {
-            int count = glc.APEntriesNotPostedToGL();
-            return count;
+            return glc.APEntriesNotPostedToGL();
         }
 
         private int CheckForARUnpostedEntries()
         {
-            int count = glc.AREntriesNotPostedToGL();
-            return count;
+            return glc.AREntriesNotPostedToGL();
         }
 
         private int CheckForPRUnpostedEntries()
         {
-            int count = glc.PREntriesNotPostedToGL();
-            return count;
+            return glc.PREntriesNotPostedToGL();
         }
 
         private bool CashAccountHandler(ReportOptions options)

@@ -766,8 +766,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 reportOptions += "PL";
             if (chkBoxEliminatePercentageSign.Checked == true)
                 reportOptions += "NP";
-            string s = reportName + reportOptions;
-            return s;
+            return reportName + reportOptions;
         }
 
         /// <summary>

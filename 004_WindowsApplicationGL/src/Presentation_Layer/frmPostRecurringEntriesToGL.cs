@@ -114,8 +114,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
         }
 
         private List<LedgerDetailsTable> createGLLedgerDetails(long idLedger,long idRecurringEntry) {
-            List<LedgerDetailsTable> ledgerDetails = getLedgerDetails(idLedger,idRecurringEntry);
-            return ledgerDetails;
+            return getLedgerDetails(idLedger,idRecurringEntry);
         }
         
         private GLRecurringEntriesTable getDataFromGrid(int row) {
@@ -133,8 +132,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
         }
 
         private GLRecurringEntriesTable createRecurringEntry(int row) {
-            GLRecurringEntriesTable recurringEntry = getDataFromGrid(row);
-            return recurringEntry;
+            return getDataFromGrid(row);
         }
 
         private LedgerTable createGLLedgerEntry(GLRecurringEntriesTable recurringEntry) {

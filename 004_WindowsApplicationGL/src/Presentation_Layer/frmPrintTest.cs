@@ -74,8 +74,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // here can make later drawing fail.
             using (var ms = new MemoryStream(byteArrayIn))
             {
-                Image returnImage = Image.FromStream(ms);
-                return returnImage;
+                return Image.FromStream(ms);
             }
         }
         private void generateTheReport(string reportName, string reportFileXml, List<GLPrintChecksTable> reportData)

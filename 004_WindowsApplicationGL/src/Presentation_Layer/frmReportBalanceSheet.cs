@@ -618,8 +618,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private decimal consolidateGLEntries(ChartOfAccountsTable coa)
         {
-            decimal glEntriesConsolidateTotal = recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
-            return glEntriesConsolidateTotal;
+            return recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
         }
 
         /// <summary>

@@ -1422,8 +1422,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private List<ReportBSComparativeTable> consolidateTheseAccounts(List<ReportBSComparativeTable> accounts, float startAcctNum, float endAcctNum)
         {
-            List<ReportBSComparativeTable> entries = accounts.FindAll(i => i.accountNumber >= startAcctNum && i.accountNumber <= endAcctNum);
-            return entries;
+            return accounts.FindAll(i => i.accountNumber >= startAcctNum && i.accountNumber <= endAcctNum);
         }
 
         private List<ReportBSComparativeTable> getConsolidateAccounts(List<ReportBSComparativeTable> accounts)

@@ -646,8 +646,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private decimal consolidateGLEntries(ChartOfAccountsTable coa)
         {
-            decimal sum = recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
-            return sum;
+            return recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
         }
 
         private decimal consolidateMasterEntries(ChartOfAccountsTable coa, List<ChartOfAccountsTable> accounts)

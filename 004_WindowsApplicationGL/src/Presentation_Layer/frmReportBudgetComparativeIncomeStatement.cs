@@ -557,8 +557,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         decimal glEntries(ChartOfAccountsTable acct, List<ReportBudgetComparativeTable> acctEntries)
         {
-            decimal temp = acctEntries.FindAll(x => x.accountNumber == acct.accountNumber).Sum(x => x.amount);
-            return temp;
+            return acctEntries.FindAll(x => x.accountNumber == acct.accountNumber).Sum(x => x.amount);
         }
 
         decimal setGLAmounts(ChartOfAccountsTable acct, List<ReportBudgetComparativeTable> acctEntries, ReportOptions options)
@@ -627,8 +626,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // This uses the same inclusive range as consolidateMasterEntries, so actuals and
             // opening balances cover the same accounts.
-            decimal temp = accountEntries.FindAll(x => (x.accountNumber >= coa.accountNumber & x.accountNumber <= coa.accountConsolidateThru)).Sum(x => x.amount);
-            return temp;
+            return accountEntries.FindAll(x => (x.accountNumber >= coa.accountNumber & x.accountNumber <= coa.accountConsolidateThru)).Sum(x => x.amount);
         }
 
         decimal setGLAmountsConsolidated(ChartOfAccountsTable acct, List<ChartOfAccountsTable> acctGroupEntries, List<ReportBudgetComparativeTable> glEntries, ReportOptions options)

@@ -651,8 +651,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private List<ChartOfAccountsTable> BeginningBalancesForCashOrEquivalentAccounts()
         {
-            List<ChartOfAccountsTable> cashAccountTableEntries = coas.FindAll(i => i.accountCashFlow == 4);
-            return cashAccountTableEntries;
+            return coas.FindAll(i => i.accountCashFlow == 4);
         }
 
         private decimal setCashAtBeginningOfYear(int year, long? dept)

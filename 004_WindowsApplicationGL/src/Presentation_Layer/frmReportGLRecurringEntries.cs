@@ -93,15 +93,13 @@ namespace WindowsApplication_GL.Presentation_Layer
         [MethodImpl(MethodImplOptions.NoInlining)]
         DateTime getStartDate(DateTime date) 
         {
-            DateTime firstDay = new DateTime(date.Year, date.Month, 1);
-            return firstDay;
+            return new DateTime(date.Year, date.Month, 1);
         }
         [MethodImpl(MethodImplOptions.NoInlining)]
         DateTime getEndDate(DateTime date)
         {
             // For example, a date in February 2024 gives February 29, 2024.
-            DateTime lastDay = new DateTime(date.Year, date.Month, DateTime.DaysInMonth(date.Year, date.Month));
-            return lastDay;
+            return new DateTime(date.Year, date.Month, DateTime.DaysInMonth(date.Year, date.Month));
         }
         [MethodImpl(MethodImplOptions.NoInlining)]
         string getDept(long idDept) 

@@ -78,8 +78,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private DateTime getSmallestDate(List<DateTime> dates)
         {
-            DateTime result = dates.Min();
-            return result;
+            return dates.Min();
         }
         /// <summary>
         /// Loads every posting for the sales through tax groups in a single query, from the

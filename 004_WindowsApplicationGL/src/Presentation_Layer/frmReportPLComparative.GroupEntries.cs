@@ -18,16 +18,14 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Both bounds are inclusive, so entries posted on the YTD start date and on the end
             // date are counted.
-            var ytdEntries = allAccountsData.FindAll(entry => entry.entryDate >= options.YtdStartDate && entry.entryDate <= options.endDate.Value);
-            return ytdEntries;
+            return allAccountsData.FindAll(entry => entry.entryDate >= options.YtdStartDate && entry.entryDate <= options.endDate.Value);
         }
 
         //Method for setting all Statement of Achivity PriorYtd Entries
         [MethodImpl(MethodImplOptions.NoInlining)]
 		private List<ReportPLComparativeTable> setPriorYtdEntries(ReportOptions options)
         {
-            var ytdEntries = allAccountsData.FindAll(entry => entry.entryDate >=options.priorYtdStartDate.Value && entry.entryDate <= options.priorYtdEndDate.Value);
-            return ytdEntries;
+            return allAccountsData.FindAll(entry => entry.entryDate >=options.priorYtdStartDate.Value && entry.entryDate <= options.priorYtdEndDate.Value);
         }
 
         //Method for setting all Statement of Achivity TwoYearsPriorYtd Entries
@@ -55,8 +53,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 				changeDate.endDate = options.endDate.Value.AddYears(-1);
 			}
 
-			var twoYearsPriorYtdEntries = allAccountsData.FindAll(entry => entry.entryDate >= changeDate.startDate.Value && entry.entryDate <= changeDate.endDate.Value);
-			return twoYearsPriorYtdEntries;
+			return allAccountsData.FindAll(entry => entry.entryDate >= changeDate.startDate.Value && entry.entryDate <= changeDate.endDate.Value);
 		}
 
 
@@ -77,8 +74,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // A consolidated row totals every entry whose account range holds this account's
             // number, so entries are matched by range and not by account id.
-            decimal sum = accountEntries.FindAll(entry => entry.acctRange.Contains((int)coa.accountNumber)).Sum(entry => entry.amount);
-            return sum;
+            return accountEntries.FindAll(entry => entry.acctRange.Contains((int)coa.accountNumber)).Sum(entry => entry.amount);
         }
 
         //Method for consolidating Master Amounts for Consolidated Accounts

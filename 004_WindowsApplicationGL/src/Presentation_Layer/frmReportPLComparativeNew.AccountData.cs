@@ -99,8 +99,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private DateTime getSmallestDate(List<DateTime> dates)
         {            
-            DateTime minDate = dates.Min();
-            return minDate;          
+            return dates.Min();
         }
 
         /// <summary>

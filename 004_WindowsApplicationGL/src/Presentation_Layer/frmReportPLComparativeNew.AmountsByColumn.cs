@@ -404,8 +404,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private decimal setAmountTotalsConsolidated(ChartOfAccountsTable acct, List<ChartOfAccountsTable> acctGroupEntries, List<ReportPLComparativeTable> glEntries, ReportOptions options)
         {
-            decimal total = consolidateGLEntries(acct, glEntries);
-            return total;
+            return consolidateGLEntries(acct, glEntries);
         }
 
         private decimal consolidateGLEntries(ChartOfAccountsTable coa, List<ReportPLComparativeTable> accountEntries)

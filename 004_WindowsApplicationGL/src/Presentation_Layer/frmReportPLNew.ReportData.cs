@@ -477,8 +477,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Matches the row's accountNumber against the chart entry's id, not its account
             // number, and sums only fromToAccountTotal, even when given the year-to-date rows.
-            decimal total = accountEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
-            return total;
+            return accountEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
         }
 
 
@@ -502,8 +501,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private decimal glEntries(ChartOfAccountsTable coa, List<ReportPLTable> currentEntries)
         {
-            decimal total = currentEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
-            return total;
+            return currentEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
         }
 
 
@@ -542,8 +540,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // Rounded to one decimal place: 250 of 1,000 gives 25.0. A zero whole returns 0
                 // rather than dividing by zero.
-                decimal percent = Math.Round((accountAmount / wholeAmount) * 100, 1);
-                return percent;
+                return Math.Round((accountAmount / wholeAmount) * 100, 1);
             }
             else
                 return 0.00m;

@@ -535,8 +535,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private int getCurrentYear()
         {
             DateTime d = DateTime.Today;
-            int year = d.Year;
-            return year;
+            return d.Year;
         }
 
         /// <summary>
@@ -563,8 +562,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private MainDeleteHistoryTable GetMainDeleteHistory(long idMainDeleteHistory)
         {
-            MainDeleteHistoryTable entry = glc.PopulateMainDelteHistory(idMainDeleteHistory);
-            return entry;
+            return glc.PopulateMainDelteHistory(idMainDeleteHistory);
         }
 
         /// <summary>

@@ -341,8 +341,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // formatted "#,##0.00", so the thousands separator must parse under the running
             // culture. An empty ending balance never reaches here because btnOk_Click checks for
             // it first.
-            decimal entryAmount = decimal.MinusOne * currentAmounts - decimal.Parse(txtSetEndingBalance.Text);
-            return entryAmount;
+            return decimal.MinusOne * currentAmounts - decimal.Parse(txtSetEndingBalance.Text);
         }
 
         private LedgerTable saveInventoryToLedger()

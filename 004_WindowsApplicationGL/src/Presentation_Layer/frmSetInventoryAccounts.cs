@@ -503,8 +503,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             string msgs = msg_1 + msg_3 + msg_4 + msg_5 + msg_2;
 
-            DialogResult dr = MessageBox.Show(msgs, "SELECTION Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk);
-            return dr;
+            return MessageBox.Show(msgs, "SELECTION Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk);
         }
 
         /// <summary>

@@ -413,20 +413,17 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private int CheckForAPUnpostedEntries()
         {
-            int retVal = glc.APEntriesNotPostedToGL();
-            return retVal;
+            return glc.APEntriesNotPostedToGL();
         }
 
         private int CheckForARUnpostedEntries()
         {
-            int retVal = glc.AREntriesNotPostedToGL();
-            return retVal;
+            return glc.AREntriesNotPostedToGL();
         }
 
         private int CheckForPRUnpostedEntries()
         {
-            int retVal = glc.PREntriesNotPostedToGL();
-            return retVal;
+            return glc.PREntriesNotPostedToGL();
         }
 
         private bool deptEntryFound(string dept)

@@ -670,8 +670,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private decimal getAccountTotalsFromGL(long idCoa, long idDept, List<YearEndCloseOutTable> glEntries)
         {
             // Adds every period row for the account and department, debit plus credit.
-            decimal closeOutTotal = glEntries.FindAll(i => i.idCoa == idCoa && i.idDept == idDept).Sum(i => i.debitAmount + i.creditAmount);
-            return closeOutTotal;
+            return glEntries.FindAll(i => i.idCoa == idCoa && i.idDept == idDept).Sum(i => i.debitAmount + i.creditAmount);
         }
 
         private List<GLMasterTable> getEntriesFromGrd(int year, List<GLMasterTable> newMasterEntries)
