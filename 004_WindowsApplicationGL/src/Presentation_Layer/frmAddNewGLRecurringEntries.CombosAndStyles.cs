@@ -28,14 +28,14 @@ namespace WindowsApplication_GL.Presentation_Layer
             // steps must follow the DataSource assignment.
             cmbVendorCode.Splits[0].DisplayColumns[Constants.entryNum].Visible = false;
             cmbVendorCode.Splits[0].DisplayColumns[Constants.vendorName].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.address].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.city].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.state].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.zip].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.phone].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.website].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.email].Visible = false;
-            cmbVendorCode.Splits[0].DisplayColumns[Constants.terms].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.addressInfoId].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.comments].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.federalId].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.type1099].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.boxNumber1099].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.vendorAccountNumber].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.paymentTerms].Visible = false;
+            cmbVendorCode.Splits[0].DisplayColumns[Constants.discountPercentage].Visible = false;
             cmbVendorCode.ValueMember = Constants.vendorCode;
             cmbVendorCode.DisplayMember = Constants.vendorCode;
 
@@ -71,15 +71,15 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 cmbVendorName.Splits[0].DisplayColumns[Constants.entryNum].Visible = false;
                 cmbVendorName.Splits[0].DisplayColumns[Constants.vendorCode].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.address].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.city].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.state].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.zip].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.phone].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.website].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.email].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.terms].Visible = false;
-                cmbVendorName.Splits[0].DisplayColumns[Constants.fax].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.addressInfoId].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.comments].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.federalId].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.type1099].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.boxNumber1099].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.vendorAccountNumber].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.paymentTerms].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.discountPercentage].Visible = false;
+                cmbVendorName.Splits[0].DisplayColumns[Constants.daysForDiscount].Visible = false;
                 cmbVendorName.ValueMember = Constants.vendorName;
                 cmbVendorName.DisplayMember = Constants.vendorName;
 
@@ -97,15 +97,15 @@ namespace WindowsApplication_GL.Presentation_Layer
             journals = glc.populateJournal();
             cmbJournal.DataSource = journals;
             cmbJournal.Splits[0].DisplayColumns[Constants.entryNum].Visible = false;
-            cmbJournal.ValueMember = Constants.companyNumCaps;
-            cmbJournal.DisplayMember = Constants.companyNumCaps;
+            cmbJournal.ValueMember = Constants.journalCode;
+            cmbJournal.DisplayMember = Constants.journalCode;
 
             cmbJournal.ColumnHeaders = false;
             cmbJournal.ExtendRightColumn = true;
 
-            int w1 = getDropDownWidthCol1(cmbJournal, Constants.companyNumCaps);
+            int w1 = getDropDownWidthCol1(cmbJournal, Constants.journalCode);
             int w2 = getDropDownWidthCol2(cmbJournal, Constants.journalName);
-            cmbJournal.Splits[0].DisplayColumns[Constants.companyNumCaps].Width = w1;
+            cmbJournal.Splits[0].DisplayColumns[Constants.journalCode].Width = w1;
             cmbJournal.Splits[0].DisplayColumns[Constants.journalName].Width = w2;
             cmbJournal.DropDownWidth = w1 + w2;
         }
@@ -116,10 +116,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             cmbAccounts.DataSource = coas;
 
             cmbAccounts.Splits[0].DisplayColumns[Constants.entryNum].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns[Constants.testingNum].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns[Constants.db].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns[Constants.cr].Visible = false;
-            cmbAccounts.Splits[0].DisplayColumns[Constants.date_tx].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns[Constants.groupId].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns[Constants.accountActive].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns[Constants.accountCashFlow].Visible = false;
+            cmbAccounts.Splits[0].DisplayColumns[Constants.accountConsolidateThru].Visible = false;
             cmbAccounts.Splits[0].DisplayColumns[Constants.acctName].Style.HorizontalAlignment = AlignHorzEnum.General;
             cmbAccounts.ValueMember = Constants.acctNumber;
             cmbAccounts.DisplayMember = Constants.acctNumber;
@@ -148,11 +148,11 @@ namespace WindowsApplication_GL.Presentation_Layer
             coasAcctName = coas.OrderBy(itm => itm.accountName).ToList();
             cmbDescription.DataSource = coasAcctName;
             cmbDescription.Splits[0].DisplayColumns[Constants.entryNum].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns[Constants.refNum].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns[Constants.testingNum].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns[Constants.db].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns[Constants.cr].Visible = false;
-            cmbDescription.Splits[0].DisplayColumns[Constants.date_tx].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns[Constants.accountType].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns[Constants.groupId].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns[Constants.accountActive].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns[Constants.accountCashFlow].Visible = false;
+            cmbDescription.Splits[0].DisplayColumns[Constants.accountConsolidateThru].Visible = false;
             cmbDescription.Splits[0].DisplayColumns[Constants.acctName].Style.HorizontalAlignment = AlignHorzEnum.General;
             cmbDescription.ValueMember = Constants.acctName;
             cmbDescription.DisplayMember = Constants.acctName;
