@@ -37,12 +37,12 @@ namespace WindowsApplication_AP.Presentation_Layer
                 AccountColHandler(gr, cmbAccounts.Text);
 
             }
-            else if (gr.Col == gr.Cols[(string)AMEUtil.CHARTOFACCOUNTS_DESC].Index)
+            else if (gr.Col == gr.Cols[AMEUtil.CHARTOFACCOUNTS_DESC].Index)
             {
                 AccountNameColHandler(gr, cmbDescription.Text);
 
             }
-            else if (gr.Col == gr.Cols[(string)AMEUtil.AMOUNT].Index)
+            else if (gr.Col == gr.Cols[AMEUtil.AMOUNT].Index)
             {
                 amountColHandler(gr);
 
@@ -211,21 +211,21 @@ namespace WindowsApplication_AP.Presentation_Layer
 
                 // Each cell is checked for null and for empty text before long.Parse; text that is
                 // not a number still throws.
-                if (grd[row, (string)AMEUtil.CHARTOFACCOUNTS_ID] != null )
+                if (grd[row, AMEUtil.CHARTOFACCOUNTS_ID] != null )
                 {
 
-                    if (grd[row, (string)AMEUtil.CHARTOFACCOUNTS_ID].ToString() != "")
+                    if (grd[row, AMEUtil.CHARTOFACCOUNTS_ID].ToString() != "")
                     {
-                        ledgerDetail.idAccount = long.Parse(grd[row, (string)AMEUtil.CHARTOFACCOUNTS_ID].ToString());
+                        ledgerDetail.idAccount = long.Parse(grd[row, AMEUtil.CHARTOFACCOUNTS_ID].ToString());
                     }
                 }
 
-                if (grd[row, (string)AMEUtil.AMOUNT] != null )
+                if (grd[row, AMEUtil.AMOUNT] != null )
                 {
 
-                    if (grd[row, (string)AMEUtil.AMOUNT].ToString() != "")
+                    if (grd[row, AMEUtil.AMOUNT].ToString() != "")
                     {
-                        amount = grd[row, (string)AMEUtil.AMOUNT].ToString();
+                        amount = grd[row, AMEUtil.AMOUNT].ToString();
 
                         // A negative amount shown as " (x)" is turned back into "-x" so
                         // Decimal.Parse accepts it, e.g. "Amount (12.50)" becomes "-12.50". Only
@@ -237,20 +237,20 @@ namespace WindowsApplication_AP.Presentation_Layer
                     }
                 }
 
-                if (grd[row, (string)AMEUtil.DEPARTMENTS_ID] !=null )
+                if (grd[row, AMEUtil.DEPARTMENTS_ID] !=null )
                 {
 
-                    if (grd[row, (string)AMEUtil.DEPARTMENTS_ID].ToString() != "")
+                    if (grd[row, AMEUtil.DEPARTMENTS_ID].ToString() != "")
                     {
-                        ledgerDetail.idDepartment = long.Parse(grd[row, (string)AMEUtil.DEPARTMENTS_ID].ToString());
+                        ledgerDetail.idDepartment = long.Parse(grd[row, AMEUtil.DEPARTMENTS_ID].ToString());
                     }
                 }
-                if (grd[row, (string)AMEUtil.GL_LEDGER_DETAILS_ID] != null)
+                if (grd[row, AMEUtil.GL_LEDGER_DETAILS_ID] != null)
                 {
 
-                    if (grd[row, (string)AMEUtil.GL_LEDGER_DETAILS_ID].ToString() != "")
+                    if (grd[row, AMEUtil.GL_LEDGER_DETAILS_ID].ToString() != "")
                     {
-                        ledgerDetail.id = long.Parse(grd[row, (string)AMEUtil.GL_LEDGER_DETAILS_ID].ToString());
+                        ledgerDetail.id = long.Parse(grd[row, AMEUtil.GL_LEDGER_DETAILS_ID].ToString());
                     }
                 }
                 ledgerDetail.idLedger = idLedger;
@@ -313,21 +313,21 @@ namespace WindowsApplication_AP.Presentation_Layer
             {
                 apLedgerDetail = new APLedgerDetails();
 
-                if (grd[row, (string)AMEUtil.CHARTOFACCOUNTS_ID] != null)
+                if (grd[row, AMEUtil.CHARTOFACCOUNTS_ID] != null)
                 {
 
-                    if (grd[row, (string)AMEUtil.CHARTOFACCOUNTS_ID].ToString() != "")
+                    if (grd[row, AMEUtil.CHARTOFACCOUNTS_ID].ToString() != "")
                     {
-                        apLedgerDetail.idChartOfAccounts = long.Parse(grd[row, (string)AMEUtil.CHARTOFACCOUNTS_ID].ToString());
+                        apLedgerDetail.idChartOfAccounts = long.Parse(grd[row, AMEUtil.CHARTOFACCOUNTS_ID].ToString());
                     }
                 }
 
-                if (grd[row, (string)AMEUtil.AMOUNT] != null)
+                if (grd[row, AMEUtil.AMOUNT] != null)
                 {
 
-                    if (grd[row, (string)AMEUtil.AMOUNT].ToString() != "")
+                    if (grd[row, AMEUtil.AMOUNT].ToString() != "")
                     {
-                        amount = grd[row, (string)AMEUtil.AMOUNT].ToString();
+                        amount = grd[row, AMEUtil.AMOUNT].ToString();
 
                         // Same conversion as in getGLDataFromGrid: " (x)" becomes "-x" before
                         // parsing.
@@ -338,20 +338,20 @@ namespace WindowsApplication_AP.Presentation_Layer
                     }
                 }
 
-                if (grd[row, (string)AMEUtil.DEPARTMENTS_ID] != null)
+                if (grd[row, AMEUtil.DEPARTMENTS_ID] != null)
                 {
 
-                    if (grd[row, (string)AMEUtil.DEPARTMENTS_ID].ToString() != "")
+                    if (grd[row, AMEUtil.DEPARTMENTS_ID].ToString() != "")
                     {
-                        apLedgerDetail.idDept = long.Parse(grd[row, (string)AMEUtil.DEPARTMENTS_ID].ToString());
+                        apLedgerDetail.idDept = long.Parse(grd[row, AMEUtil.DEPARTMENTS_ID].ToString());
                     }
                 }
-                if (grd[row, (string)AMEUtil.APLEDGER_DETAILS_ID] != null)
+                if (grd[row, AMEUtil.APLEDGER_DETAILS_ID] != null)
                 {
 
-                    if (grd[row, (string)AMEUtil.APLEDGER_DETAILS_ID].ToString() != "")
+                    if (grd[row, AMEUtil.APLEDGER_DETAILS_ID].ToString() != "")
                     {
-                        apLedgerDetail.id = long.Parse(grd[row, (string)AMEUtil.APLEDGER_DETAILS_ID].ToString());
+                        apLedgerDetail.id = long.Parse(grd[row, AMEUtil.APLEDGER_DETAILS_ID].ToString());
                     }
                 }
                 apLedgerDetail.idAPLedger = idAPLedger;
@@ -373,20 +373,20 @@ namespace WindowsApplication_AP.Presentation_Layer
 
             row = grd.RowSel;
 
-            if (grd[row, (string)AMEUtil.CHARTOFACCOUNTS_DESC] != null)
-                if (grd[row, (string)AMEUtil.CHARTOFACCOUNTS_DESC].ToString() != "")
-                    accountSelected = grd[row, (string)AMEUtil.CHARTOFACCOUNTS_DESC].ToString();
+            if (grd[row, AMEUtil.CHARTOFACCOUNTS_DESC] != null)
+                if (grd[row, AMEUtil.CHARTOFACCOUNTS_DESC].ToString() != "")
+                    accountSelected = grd[row, AMEUtil.CHARTOFACCOUNTS_DESC].ToString();
 
             // Rows with no account description count as empty; nothing is deleted and the user is
             // warned.
             if (accountSelected.Equals(""))
             {
-                MessageBox.Show((string)AMEUtil.NOROW, (string)AMEUtil.INFO, MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                MessageBox.Show(AMEUtil.NOROW, AMEUtil.INFO, MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 return;
             }
 
             DialogResult selection;
-            selection = MessageBox.Show((string)AMEUtil.SELECTED_ITEM + accountSelected, (string)AMEUtil.CONFIRM_DELETION, MessageBoxButtons.YesNo, MessageBoxIcon.Question);
+            selection = MessageBox.Show(AMEUtil.SELECTED_ITEM + accountSelected, AMEUtil.CONFIRM_DELETION, MessageBoxButtons.YesNo, MessageBoxIcon.Question);
 
             if (selection == DialogResult.Yes)
             {

@@ -171,12 +171,12 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             // Styles.Add is called with a fixed name; the enter and leave highlights depend on the
             // "CellEnter" and "CellLeave" styles existing before cells are entered.
-            CellStyle cellStyle = (CellStyle)grid.Styles.Add("CellEnter");
+            CellStyle cellStyle = grid.Styles.Add("CellEnter");
             cellStyle.BackColor = System.Drawing.Color.BlanchedAlmond;
         }
         private void setStylesCellLeave(C1.Win.C1FlexGrid.C1FlexGrid grid)
         {
-            CellStyle cellStyle = (CellStyle)grid.Styles.Add("CellLeave");
+            CellStyle cellStyle = grid.Styles.Add("CellLeave");
             cellStyle.BackColor = System.Drawing.Color.White;
         }
         private void activeGridCellBackground(C1.Win.C1FlexGrid.C1FlexGrid grid)

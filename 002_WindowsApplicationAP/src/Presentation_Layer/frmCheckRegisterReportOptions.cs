@@ -222,7 +222,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             // The account is looked up by displayed bank name rather than by id, so when two
             // accounts share a bank name the first in the list wins. When nothing matches,
             // bankAcctNumber and idMainCheckRegister keep whatever the options object defaults to.
-            MainCheckingAccounts mainCheckingAccount = mainCheckingAccounts.Find(i => i.bankName == (string)cmbCheckingAccount.Text);
+            MainCheckingAccounts mainCheckingAccount = mainCheckingAccounts.Find(i => i.bankName == cmbCheckingAccount.Text);
             if (mainCheckingAccount != null)
             {
                 checkRegisterReportOptions.bankAcctNumber = mainCheckingAccount.accountNumber;
