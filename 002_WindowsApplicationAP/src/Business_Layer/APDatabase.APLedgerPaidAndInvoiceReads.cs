@@ -38,7 +38,7 @@ namespace WindowsApplication_AP.Business_Layer
                                        id = x.Id,
                                        datePostedGL = x.DatePostedGL,
                                        idVendor = (long)(x.IdVendor == null ? 0 : x.IdVendor),
-                                       idLedger = (long?)(x.IdLedger == null ? 0 : x.IdLedger),
+                                       idLedger = (x.IdLedger == null ? 0 : x.IdLedger),
                                        invoiceDate = x.InvoiceDate,
                                        invoiceNum = x.InvoiceNum,
                                        itemDescription = x.ItemDescription,
@@ -83,7 +83,7 @@ namespace WindowsApplication_AP.Business_Layer
                                 idVendor = (long)(x.IdVendor == null ? 0 : x.IdVendor),
                                 vendorId = GetVendorId(x.IdVendor),
                                 vendorName = GetVendorName(x.IdVendor),
-                                idAPLedger = (long)(x.Id == null ? 0 : x.Id),
+                                idAPLedger = (x.Id == null ? 0 : x.Id),
                                 paid = (bool)(x.Paid == null ? false : x.Paid),
                             }).ToList<InvoiceRpt>();
             }

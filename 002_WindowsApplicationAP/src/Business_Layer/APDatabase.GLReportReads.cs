@@ -65,7 +65,7 @@ namespace WindowsApplication_AP.Business_Layer
                              idLedger = l.id,
                              idDept = gl.IdDepartment == null ? 0 : (long)gl.IdDepartment,
                              accountNumber = coa.AccountNumber == null ? 0 : (float)coa.AccountNumber,
-                             idVendor = l.idVendor == null ? 0 : (long)l.idVendor,
+                             idVendor = l.idVendor == null ? 0 : l.idVendor,
                              debit = gl.Credit == true || gl.Amount == null ? 0 : (decimal)gl.Amount,
                              credit = gl.Credit == true && gl.Amount != null ? -(decimal)gl.Amount : 0
                          }).ToList();

@@ -47,7 +47,7 @@ namespace WindowsApplication_AP.Business_Layer
                 db = new MyDatabaseContext(connectionString);
 
                 var u = db.GL_GroupChartOfAccounts
-                    .Where(p => ((long)p.Id == id))
+                    .Where(p => (p.Id == id))
                     .FirstOrDefault();
 
                 if (u != null)

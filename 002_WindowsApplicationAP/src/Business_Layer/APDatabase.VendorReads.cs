@@ -100,7 +100,7 @@ namespace WindowsApplication_AP.Business_Layer
                                        credit = mainVendorDetails.Credit,
                                        departmentID = mainVendorDetails.DepartmentID == null ? 0 : (long)mainVendorDetails.DepartmentID,
                                        id = mainVendorDetails.Id,
-                                       vendorID = mainVendorDetails.VendorID == null ? 0 : (long)mainVendorDetails.VendorID
+                                       vendorID = mainVendorDetails.VendorID == null ? 0 : mainVendorDetails.VendorID
 
                                    }).ToList();
             }
