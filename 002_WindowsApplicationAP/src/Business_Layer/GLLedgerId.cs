@@ -13,11 +13,11 @@ namespace WindowsApplication_AP.Business_Layer
     /// <summary>
     /// Holds a general-ledger id; zero means no ledger has been set.
     /// </summary>
-    public class UsarEsto
+    public class GLLedgerId
     {
         public long idGLLedger { get; set; }
 
-        public UsarEsto()
+        public GLLedgerId()
         {
             // Zero is the unset value, since a real ledger id is expected to be nonzero.
             idGLLedger = 0;
