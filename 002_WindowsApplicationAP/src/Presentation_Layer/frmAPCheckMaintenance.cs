@@ -314,7 +314,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// This expects month/day/year text split on '/'. For example, "12/31/2013" becomes 31
         /// December 2013. Any other shape throws.
         /// </summary>
-        private DateTime UseThisTime(string date)
+        private DateTime ParseMonthDayYear(string date)
         {
             string[] dateArr = date.Split('/');
 

@@ -654,7 +654,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             List<APPostInfo> postingEntries = new List<APPostInfo>();
             APPostInfo postingEntry = null;
             APPostInfo paidEntry = null;
-            MainVendor hueso = new MainVendor();
+            MainVendor unusedVendor = new MainVendor();
             decimal totalAmountLedgerDetails = 0;
 
             foreach (APPaymentDetails apPayment in unpostedAPPaymentDetails)

@@ -74,10 +74,10 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             List<AgingRpt> data = new List<AgingRpt>();
             AgingRpt entry = null;
-            List<AgingRpt> qus4 = groupedVendors.FindAll(i => 
+            List<AgingRpt> bracketInvoices = groupedVendors.FindAll(i => 
                 i.dueDate > startDate && i.dueDate <= endDate);
 
-            foreach(AgingRpt i in qus4)
+            foreach(AgingRpt i in bracketInvoices)
             {
                 entry = new AgingRpt();
                 entry.dueDate = i.dueDate;
@@ -103,10 +103,10 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             List<AgingRpt> data = new List<AgingRpt>();
             AgingRpt entry = null;
-            List<AgingRpt> qus4 = groupedVendors.FindAll(i =>
+            List<AgingRpt> bracketInvoices = groupedVendors.FindAll(i =>
                 i.dueDate > startDate && i.dueDate <= endDate);
 
-            foreach (AgingRpt i in qus4)
+            foreach (AgingRpt i in bracketInvoices)
             {
                 entry = new AgingRpt();
                 entry.dueDate = i.dueDate;
@@ -130,10 +130,10 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             List<AgingRpt> data = new List<AgingRpt>();
             AgingRpt entry = null;
-            List<AgingRpt> qus4 = groupedVendors.FindAll(i =>
+            List<AgingRpt> bracketInvoices = groupedVendors.FindAll(i =>
                 i.dueDate > startDate && i.dueDate <= endDate);
 
-            foreach (AgingRpt i in qus4)
+            foreach (AgingRpt i in bracketInvoices)
             {
                 entry = new AgingRpt();
                 entry.dueDate = i.dueDate;
@@ -158,9 +158,9 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             List<AgingRpt> data = new List<AgingRpt>();
             AgingRpt entry = null;
-            List<AgingRpt> qus4 = groupedVendors.FindAll(i => i.dueDate <= startDate);
+            List<AgingRpt> bracketInvoices = groupedVendors.FindAll(i => i.dueDate <= startDate);
 
-            foreach (AgingRpt i in qus4)
+            foreach (AgingRpt i in bracketInvoices)
             {
                 entry = new AgingRpt();
                 entry.dueDate = i.dueDate;
