@@ -176,8 +176,7 @@ namespace WindowsApplication_AP
         /// </summary>
         private Form winformOpen(string formName)
         {
-            Form f = Application.OpenForms[formName];
-            return f;
+            return Application.OpenForms[formName];
         }
 
         /// <summary>

@@ -157,8 +157,7 @@ namespace WindowsApplication_AP.Business_Layer
             // Throws ArgumentException when the bytes are not a readable image, and a null array
             // fails at the Write above.
             Bitmap bp = new Bitmap(ms);
-            Image returnImage = bp;
-            return returnImage;
+            return bp;
         }
 
         private byte[] ImageToByteArray(Image imageIn)

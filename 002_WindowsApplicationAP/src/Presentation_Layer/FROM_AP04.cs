@@ -865,8 +865,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         {
             // Returns null when no open form has this name. Callers treat any non-null result as
             // "already open".
-            Form openForm = System.Windows.Forms.Application.OpenForms[formName];
-            return openForm;
+            return System.Windows.Forms.Application.OpenForms[formName];
         }
 
         /// <summary>

@@ -144,9 +144,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             month = ((DateTime)date.Value).Month;
             day = ((DateTime)date.Value).Day;
 
-            DateTime d = new DateTime(year, month, day);
-
-            return d;
+            return new DateTime(year, month, day);
         }
 
         /// <summary>
@@ -326,9 +324,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             day = int.Parse(dateArr[1]);
             year = int.Parse(dateArr[2]);
 
-            DateTime d = new DateTime(year, month, day);
-
-            return d;
+            return new DateTime(year, month, day);
         }
 
         /// <summary>

@@ -215,16 +215,12 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// </summary>
         private ChartOfAccounts GetCOAInfo(long idCoa)
         {
-            ChartOfAccounts coa = coas.Find(i => i.id == idCoa);
-
-            return coa;
+            return coas.Find(i => i.id == idCoa);
         }
 
         private MainVendor GetVendorInfo(long idVendor)
         {
-            MainVendor vendor = vendors.Find(i => i.id == idVendor);
-
-            return vendor;
+            return vendors.Find(i => i.id == idVendor);
         }
 
         private void btnClose_Click(object sender, EventArgs e)

@@ -419,14 +419,12 @@ namespace WindowsApplication_AP.Presentation_Layer
 
         private APLedger CreateAPLedgerEntry()
         {
-            APLedger apLedger = GetAPDataFromForm();
-            return apLedger;
+            return GetAPDataFromForm();
         }
 
         private List<APLedgerDetails> CreateAPLedgerDetailsEntry(long idAPLedger)
         {
-            List<APLedgerDetails> apLedgerDetails = GetAPDataFromGrid(idAPLedger);
-            return apLedgerDetails;
+            return GetAPDataFromGrid(idAPLedger);
         }
 
         private APLedger GetAPDataFromForm()

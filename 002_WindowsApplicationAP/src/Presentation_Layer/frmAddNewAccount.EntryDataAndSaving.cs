@@ -439,17 +439,13 @@ namespace WindowsApplication_AP.Presentation_Layer
     [MethodImpl(MethodImplOptions.NoInlining)]
     private ChartOfAccounts createNewRegularAccountEntry()
     {
-      ChartOfAccounts cOas = getDataFromAccountInfoTab();
-
-      return cOas;
+      return getDataFromAccountInfoTab();
     }
 
     [MethodImpl(MethodImplOptions.NoInlining)]
     private GroupChartOfAccounts createNewSubHeaderAccountEntry()
     {
-      GroupChartOfAccounts gc = getSubHeaderDataFromAccountInfoTab();
-
-      return gc;
+      return getSubHeaderDataFromAccountInfoTab();
     }
 
     /// <summary>Returns record id (long) if the user selects a record to save against
@@ -632,9 +628,7 @@ namespace WindowsApplication_AP.Presentation_Layer
     [MethodImpl(MethodImplOptions.NoInlining)]
     private ChartOfAccounts createUpdatedRegularAccountEntry()
     {
-      ChartOfAccounts cOas = getDataFromAccountInfoTab();
-
-      return cOas;
+      return getDataFromAccountInfoTab();
     }
 
   }

@@ -136,8 +136,7 @@ namespace WindowsApplication_AP.Presentation_Layer
     private int getCurrentYear()
     {
       DateTime today = DateTime.Today;
-      int currentYear = today.Year;
-      return currentYear;
+      return today.Year;
     }
 
     private List<string> buildYearList()

@@ -19,8 +19,7 @@ namespace WindowsApplication_AP.Presentation_Layer
     {
         GroupChartOfAccounts createUpdatedHeaderAccountEntry()
         {
-            GroupChartOfAccounts gcoa = getHeaderDataFromAccountInfoTab();
-            return gcoa;
+            return getHeaderDataFromAccountInfoTab();
         }
         void saveUpdatedAccountInformationTab()
         {

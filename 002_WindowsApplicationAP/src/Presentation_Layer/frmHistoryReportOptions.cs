@@ -53,8 +53,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             // Vendors are keyed by name here, so when several records share a name only the first
             // one returned is kept. For example, two records named "Acme" with different ids give
             // one combo row, and that row carries the first record's id.
-            List<MainVendor> distinctVendors = allVendors.GroupBy(x => x.vendorName).Select(x => x.First()).ToList();
-            return distinctVendors;
+            return allVendors.GroupBy(x => x.vendorName).Select(x => x.First()).ToList();
         }
 
         private void initCmbVendorName()

@@ -186,9 +186,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 				day = 1;
 			}
 
-			DateTime retDate = new DateTime(year, month, day);
-
-			return retDate;
+			return new DateTime(year, month, day);
 		}
 
 
@@ -198,9 +196,7 @@ namespace WindowsApplication_AP.Presentation_Layer
 			int month = 1;
 			int day = 1;
 
-			DateTime retDate = new DateTime(year, month, day);
-
-			return retDate;
+			return new DateTime(year, month, day);
 		}
 
 
