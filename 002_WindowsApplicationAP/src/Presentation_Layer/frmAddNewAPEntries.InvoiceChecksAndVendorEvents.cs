@@ -223,7 +223,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             if (isDateEmpty(invoiceDueDate))
                 return true;
 
-            if (IsDueDateGreaterThanInvoiceDate(ConvertToDateTime(invoiceDate), ConvertToDateTime(invoiceDueDate)))
+            if (IsDueDateBeforeInvoiceDate(ConvertToDateTime(invoiceDate), ConvertToDateTime(invoiceDueDate)))
                 return true;
 
             if (isDateBeforeInvoiceDate(invoiceDate))
@@ -265,13 +265,13 @@ namespace WindowsApplication_AP.Presentation_Layer
         }
 
         /// <summary>
-        /// Despite its name, this rejects a due date later than the invoice date. For example, an
-        /// invoice dated the 1st with a due date of the 31st returns true and shows the conflict
-        /// message.
+        /// Rejects a due date earlier than the invoice date. For example, an invoice dated the 31st
+        /// with a due date of the 1st returns true and shows the conflict message, whose text
+        /// speaks of the reverse.
         /// </summary>
-        public bool IsDueDateGreaterThanInvoiceDate(DateTime dueDate, DateTime invoiceDate)
+        public bool IsDueDateBeforeInvoiceDate(DateTime invoiceDate, DateTime dueDate)
         {
-            if (dueDate > invoiceDate)
+            if (invoiceDate > dueDate)
             {
                 MessageBox.Show("Invoice Due Date should not be greater than the Invoice Date", "Invoice Date Conflict", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 invoiceDueDate.Focus();
