@@ -539,7 +539,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// details in three range queries, keyed by the lowest and highest ids. Records are then
         /// looked up in memory instead of one query per detail.
         /// </summary>
-        private void PostingEntriesCashBasis1()
+        private void PostingEntriesCashBasisByIdRange()
         {
 
 
@@ -1140,7 +1140,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// Same as PostingEntriesAccrual, but it also preloads the ledger details for the unposted
         /// invoices by id range into globalAPLedgerDetails.
         /// </summary>
-        private void PostingEntriesAccrual1()
+        private void PostingEntriesAccrualByIdRange()
         {
             DateTime startDate = Convert.ToDateTime(dateFrom.Text);
 

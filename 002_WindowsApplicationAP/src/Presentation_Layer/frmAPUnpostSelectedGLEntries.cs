@@ -163,7 +163,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// must be non-empty, because element 0 is read. The range can include ledgers that were
         /// not selected, so each entry is matched by id below.
         /// </summary>
-        void UnpostAPEntriesFromGLAccrualHandler1()
+        void UnpostAPEntriesFromGLAccrualByIdRangeHandler()
         {
             int count = 0;
             glLedgerUnpostEntries = glLedgerUnpostEntries.OrderBy(i => i.id).ToList();
