@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 51: amounts a payment applies and posts, a customer's credit limit, and a recurring
+''' Amounts a payment applies and posts, a customer's credit limit, and a recurring
 ''' charge posted after a refused first try.
 ''' </summary>
 <Collection("AR")>

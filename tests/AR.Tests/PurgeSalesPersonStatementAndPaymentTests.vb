@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 51: the purge keeps invoices dated after its as-of date, a sales person's edits are saved
+''' The purge keeps invoices dated after its as-of date, a sales person's edits are saved
 ''' when the state was cleared, a statement carries its running balance to the next page, and a
 ''' deleted payment gives each credit it drew on back its own amount.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 32: a recurring charge's subtotal row is not counted again in its total, and the payment
+''' A recurring charge's subtotal row is not counted again in its total, and the payment
 ''' screen lists a customer whose address has no second line.
 ''' </summary>
 <Collection("AR")>
