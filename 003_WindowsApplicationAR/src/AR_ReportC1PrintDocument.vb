@@ -501,9 +501,9 @@ Partial Friend Class AR_ReportC1PrintDocument
     ' 27 (together), 28 (each sales person on its own). Parameters
     ' "from*to*person Id|All#item Id|All#1 paid only|0#Y totals only|N#1|0#".
     Private Sub PrintReport_SalesPerson(ByVal doc As C1PrintDocument, ByVal blnSeparately As Boolean)
-        Dim halves = (g_ReportParameters & "").Split("*"c)
-        Dim datFrom As Date = DateTime.Parse(halves(0)), datTo As Date = DateTime.Parse(halves(1))
-        Dim p = halves(2).Split("#"c)
+        Dim parts = (g_ReportParameters & "").Split("*"c)
+        Dim datFrom As Date = DateTime.Parse(parts(0)), datTo As Date = DateTime.Parse(parts(1))
+        Dim p = parts(2).Split("#"c)
         Dim strPerson As String = p(0), strItem As String = p(1)
         Dim blnPaidOnly As Boolean = p(2) = "1", blnTotalsOnly As Boolean = p(3) = "Y"
         SetupReportTitle(doc, "Sales Person Report", PeriodText(datFrom, datTo))
