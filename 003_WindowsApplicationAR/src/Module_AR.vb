@@ -8,7 +8,6 @@ Imports System.Net.Mail
 Imports System.Threading
 Imports System.Globalization
 Imports System.Reflection
-Imports WindowsApplication_AR.WindowsApplication_AR
 
 Module Module_AR
 #Region "Fields"
