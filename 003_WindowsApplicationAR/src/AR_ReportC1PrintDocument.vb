@@ -455,7 +455,7 @@ Partial Friend Class AR_ReportC1PrintDocument
 
     ' 24: discounts. Parameters "from&to&code&Y|N&", or "from&to&0Y|N&" for every customer.
     Private Sub PrintReport_Discounts(ByVal doc As C1PrintDocument)
-        Dim p = Params(M_andT)
+        Dim p = Params(g_strReportParamSeparator)
         Dim datFrom As Date = DateTime.Parse(p(0)), datTo As Date = DateTime.Parse(p(1))
         Dim strCode As String = If(p.Length > 4, p(2), "")
         Dim blnByName As Boolean = If(p.Length > 4, p(3), p(2).Substring(1)) = "Y"
