@@ -20,7 +20,7 @@ Friend Class AR_ReportC1Report
 
             Select Case m_ReportIndex
                 Case 0
-                    PrintReport_0(appPath)
+                    PrintReport_MailingLabels(appPath)
             End Select
 
             c1r.Render()
@@ -33,7 +33,7 @@ Friend Class AR_ReportC1Report
     End Sub
 
     ' 00: Customer mailing labels
-    Private Sub PrintReport_0(ByVal appPath As String)
+    Private Sub PrintReport_MailingLabels(ByVal appPath As String)
         c1r.Load(Path.Combine(appPath, "ARReports", "AR_MailingLabels.xml"), "AR_MailingLabels")
 
         Dim dtLabels As DataTable = ModuleDataTable.GetDataTable(ModuleDataTable.AME_Table._AR_MailingLabelsReport)
