@@ -1,5 +1,0 @@
-Imports C1.Win.C1Ribbon
-Partial Public NotInheritable Class MainFormPR
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
-
-End Class
