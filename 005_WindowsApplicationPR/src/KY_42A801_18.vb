@@ -68,12 +68,12 @@ Partial Class KY_42A801_18
         Try
             ' Late-bound on Object, so every handler above must stay a TextBox. Text that is not a
             ' number, including an empty box or "1.2.3", throws and falls to the Catch.
-            Dim DecAmount As Decimal = CType(sender, System.Object).Text
+            Dim DecAmount As Decimal = sender.Text
             ' Decimal.Round uses round-half-to-even by default: 12.345 becomes "12.34", 12.355
             ' becomes "12.36", and 5 becomes "5.00".
-            CType(sender, System.Object).Text = Decimal.Round(DecAmount, 2).ToString("#0.00")
+            sender.Text = Decimal.Round(DecAmount, 2).ToString("#0.00")
         Catch ex As Exception
-            CType(sender, System.Object).Text = ""
+            sender.Text = ""
         Finally
             ' Runs even when the entry was cleared, so the mirror boxes never keep a stale amount.
             ReCalculation()

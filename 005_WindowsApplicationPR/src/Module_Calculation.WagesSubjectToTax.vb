@@ -337,7 +337,7 @@ Partial Module Module_Calculation
         Dim curMaxLimit As Decimal = 0D
         Try
 
-            Select Case CType(eMaxLimit, enumTypeMaxWages)
+            Select Case eMaxLimit
                 Case enumTypeMaxWages.FUTA
                     curMaxLimit = GetEmployerFUTATaxLimit(strYear)
 

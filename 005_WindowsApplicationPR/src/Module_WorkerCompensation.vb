@@ -126,7 +126,7 @@ Module Module_WorkerCompensation
                                                 fg.Item(fg.Rows.Count - 1, 9) = decEmployeeTotal.ToString("0.00")
                                                 ' The rate is shown with three decimals, so 1.25
                                                 ' appears as 1.250.
-                                                fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(CDec(decRate), 3).ToString
+                                                fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(decRate, 3).ToString
                                                 fg.Item(fg.Rows.Count - 1, 11) = decGroupLifeHours.ToString("0.00")
                                                 ' Columns 12 to 14 hold the same hours as columns 4,
                                                 ' 6 and 8, but as Decimal values rather than
@@ -258,7 +258,7 @@ Module Module_WorkerCompensation
                                     fg.Item(fg.Rows.Count - 1, 7) = decPercentageWithheld.ToString("0.00")
                                     fg.Item(fg.Rows.Count - 1, 8) = decDoubletimeOT.ToString("0.00")
                                     fg.Item(fg.Rows.Count - 1, 9) = decEmployeeTotal.ToString("0.00")
-                                    fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(CDec(decRate), 3).ToString
+                                    fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(decRate, 3).ToString
                                     fg.Item(fg.Rows.Count - 1, 11) = decGroupLifeHours.ToString("0.00")
                                     fg.Item(fg.Rows.Count - 1, 12) = decRegular
                                     fg.Item(fg.Rows.Count - 1, 13) = decOT
@@ -401,7 +401,7 @@ Module Module_WorkerCompensation
                                                 fg.Item(fg.Rows.Count - 1, 7) = decPercentageWithheld.ToString("0.00")
                                                 fg.Item(fg.Rows.Count - 1, 8) = decDoubletimeOT.ToString("0.00")
                                                 fg.Item(fg.Rows.Count - 1, 9) = decEmployeeTotal.ToString("0.00")
-                                                fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(CDec(decRate), 3).ToString
+                                                fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(decRate, 3).ToString
                                                 fg.Item(fg.Rows.Count - 1, 11) = decGroupLifeHours.ToString("0.00")
                                                 fg.Item(fg.Rows.Count - 1, 12) = decRegular
                                                 fg.Item(fg.Rows.Count - 1, 13) = decOT
@@ -501,7 +501,7 @@ Module Module_WorkerCompensation
                                     fg.Item(fg.Rows.Count - 1, 7) = decPercentageWithheld.ToString("0.00")
                                     fg.Item(fg.Rows.Count - 1, 8) = decDoubletimeOT.ToString("0.00")
                                     fg.Item(fg.Rows.Count - 1, 9) = decEmployeeTotal.ToString("0.00")
-                                    fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(CDec(decRate), 3).ToString
+                                    fg.Item(fg.Rows.Count - 1, 10) = FormatNumber(decRate, 3).ToString
                                     fg.Item(fg.Rows.Count - 1, 11) = decGroupLifeHours.ToString("0.00")
                                     fg.Item(fg.Rows.Count - 1, 12) = decRegular
                                     fg.Item(fg.Rows.Count - 1, 13) = decOT

@@ -96,7 +96,7 @@ Partial Friend Class NY_NYS_45_25
 
         'Box 42
         AddEmployeeSUIInfo()
-        TextBox25.Text = CStr(TextBox82.Text)
+        TextBox25.Text = TextBox82.Text
         TextBox26.Text = "Total amount due if deposits are not required"
 
         'Box 43
@@ -107,10 +107,10 @@ Partial Friend Class NY_NYS_45_25
         TextBox27.Text = FormatNumber(decTaxesDepositPaid, 2)
 
         TextBox22.Text = "Less: Deposits credited against this amount"
-        TextBox28.Text = CStr(TextBox27.Text)
+        TextBox28.Text = TextBox27.Text
 
         TextBox23.Text = "Balance due (if negative, enclose a check)"
-        TextBox24.Text = CStr(TextBox28.Text)
+        TextBox24.Text = TextBox28.Text
 
         ' Only one of TextBox29 (amount owed) or TextBox30 (overpaid) is filled. For example,
         ' 500.00 due against 300.00 deposited puts 200.00 in TextBox29.

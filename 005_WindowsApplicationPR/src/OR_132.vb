@@ -51,7 +51,7 @@ Partial Friend Class OR_132
 
         OR_Form132_AddEmployeeSUIInfo(C1FlexGrid1, l_decTotalAmount, l_dateFirstDay, l_dateLastDay)
 
-        l_smlTotalAmount = CDec(l_decTotalAmount)
+        l_smlTotalAmount = l_decTotalAmount
         ' The designer sets no fixed rows, so every row is counted as an employee line.
         l_intCount = C1FlexGrid1.Rows.Count
 

@@ -199,7 +199,7 @@ Partial Class OR_OQ_23
 
         Using conLocal As New SqlServerCe.SqlCeConnection(g_strConnectionString)
             Using cmd As New SqlServerCe.SqlCeCommand(strSQL, conLocal)
-                cmd.Parameters.AddWithValue("@Year", CInt(g_Year))
+                cmd.Parameters.AddWithValue("@Year", g_Year)
                 conLocal.Open()
                 Try
                     Using sdr As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader

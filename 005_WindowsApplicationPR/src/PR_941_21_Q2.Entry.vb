@@ -164,11 +164,11 @@ Partial Class PR_941_21_Q2
         TextBox214.Leave
 
         Try
-            Dim n As Decimal = CDec(DirectCast(sender, Object).Text)
+            Dim n As Decimal = CDec(sender.Text)
             ' Decimal.Round rounds half to even, so 2.345 becomes 2.34.
-            DirectCast(sender, Object).Text = Decimal.Round(n, 2).ToString("0.00")
+            sender.Text = Decimal.Round(n, 2).ToString("0.00")
         Catch
-            DirectCast(sender, Object).Text = ""
+            sender.Text = ""
         Finally
             ' Runs even after a bad entry is cleared, so the totals always match the boxes.
             ReCalculate_941()

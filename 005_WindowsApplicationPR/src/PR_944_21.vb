@@ -12,7 +12,7 @@ Partial Class PR_944_21
     Private Sub PR_944_21_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.VisualStyle = CType(g_ProgramVisualStyle, C1.Win.C1Ribbon.VisualStyle)
 
-        Select Case CInt(g_Year)
+        Select Case g_Year
             Case 2023
                 Me.C1PictureBox1.BackgroundImage = My.Resources._23_f944_1
                 Me.C1PictureBox2.BackgroundImage = My.Resources._23_f944_2

@@ -15,7 +15,7 @@ Partial Class PR_944_23
 
         ' Only 2023 loads its form images. Any other year leaves the picture boxes with whatever
         ' backgrounds they already have.
-        Select Case CInt(g_Year)
+        Select Case g_Year
             Case 2023
                 Me.C1PictureBox1.BackgroundImage = My.Resources._23_f944_1
                 Me.C1PictureBox2.BackgroundImage = My.Resources._23_f944_2

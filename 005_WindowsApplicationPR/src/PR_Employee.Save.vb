@@ -33,7 +33,7 @@ Partial Class PR_Employee
                         If IsNothing(cmbBoxNumber.SelectedItem) Then
                             empInfo.BoxFor1099 = "NONE"
                         Else
-                            empInfo.BoxFor1099 = CStr(cmbBoxNumber.SelectedItem.ToString).ToUpper()
+                            empInfo.BoxFor1099 = cmbBoxNumber.SelectedItem.ToString.ToUpper()
                         End If
                 End Select
                 empInfo.Main_AddressInfo.Address1 = TextBox5.Text & ""

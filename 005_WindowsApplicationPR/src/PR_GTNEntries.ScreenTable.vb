@@ -67,7 +67,7 @@ Partial Class PR_GTNEntries
                     ' as Single. For example, 7.456 hours becomes 7.46.
                     sngPayInfoHoursSub = FormatNumber(C1FlexGrid4(intRowIndex, 2), 2)
 
-                    If CSng(sngPayInfoHoursSub) > 0.0 Then
+                    If sngPayInfoHoursSub > 0.0 Then
                         ' Columns 3, 4 and 5 of the source row each gate one output row. Their
                         ' amounts come from columns 15, 16 and 17.
                         If C1FlexGrid4(intRowIndex, 3) IsNot Nothing AndAlso C1FlexGrid4(intRowIndex, 3).ToString().Length > 0 Then

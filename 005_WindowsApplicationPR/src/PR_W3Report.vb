@@ -222,7 +222,7 @@ Public Class PR_W3Report
                                                                             TextBox13.Enter, TextBox12.Enter, TextBox11.Enter, c1DateEdit1.Enter
         ' BackColor is set late-bound, so the same handler works for TextBox and C1DateEdit
         ' senders.
-        CType(sender, Object).BackColor = Color.LightYellow
+        sender.BackColor = Color.LightYellow
     End Sub
 
     Private Sub TextBoxEx_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox33.Leave, TextBox32.Leave, TextBox31.Leave, _
@@ -235,7 +235,7 @@ Public Class PR_W3Report
                                                                          TextBox1.Leave, TextBox2.Leave, TextBox10.Leave, TextBox13.Leave, _
                                                                          TextBox12.Leave, TextBox11.Leave, c1DateEdit1.Leave
         ' Amount boxes also run TextaAmountBox_Leave on this same event.
-        CType(sender, Object).BackColor = Color.White
+        sender.BackColor = Color.White
     End Sub
 
     Private Sub ActPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActPrint.Click

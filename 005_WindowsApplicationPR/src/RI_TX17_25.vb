@@ -10,7 +10,7 @@ Partial Class RI_TX17_25
 
         Me.VisualStyle = g_ProgramVisualStyle
 
-        Select Case CInt(g_Quarter)
+        Select Case g_Quarter
             Case 1
                 RadioButton1.Checked = True
             Case 2
@@ -57,7 +57,7 @@ Partial Class RI_TX17_25
 
         ' Only 2025 and 2026 have their own form image. Any other year keeps the image set in the
         ' designer.
-        Select Case CInt(g_Year)
+        Select Case g_Year
             Case 2026
                 C1PictureBox1.BackgroundImage = My.Resources.RI_TX17_26
             Case 2025
@@ -194,7 +194,7 @@ Partial Class RI_TX17_25
             ' Print out background picture
             If C1PictureBox1.Bounds.Location.Y < 0 Then SplitContainer1.Panel1.AutoScrollPosition = New Point(0, 0)
 
-            Select Case CInt(g_Year)
+            Select Case g_Year
                 Case 2026
                     PrintImage = My.Resources.RI_TX17_26
                 Case 2025
@@ -230,7 +230,7 @@ Partial Class RI_TX17_25
             rectf.X = x + (TextBox27.Location.X * x_Ratio)
             C1PdfDocument1.DrawString(TextBox27.Text, fntNormalText, Brushes.Black, rectf, sf)
 
-            Select Case CInt(g_Quarter)
+            Select Case g_Quarter
                 Case 1
                     ' The small offsets centre the "X" in the quarter box. Quarter 4 uses a
                     ' smaller X offset.
@@ -398,7 +398,7 @@ Partial Class RI_TX17_25
             C1PdfDocument1.DrawString(g_Year, fntNormalText, Brushes.Black, rectf, sf)
 
             ' The quarter mark moves 30 points per quarter, starting at 232 for quarter 1.
-            Select Case CInt(g_Quarter)
+            Select Case g_Quarter
                 Case 1
                     rectf.X = x + 232
                 Case 2
@@ -453,7 +453,7 @@ Partial Class RI_TX17_25
                     rectf.X = x + 190
                     C1PdfDocument1.DrawString(g_Year, fntNormalText, Brushes.Black, rectf, sf)
 
-                    Select Case CInt(g_Quarter)
+                    Select Case g_Quarter
                         Case 1
                             rectf.X = x + 232
                         Case 2
