@@ -8,7 +8,7 @@ Partial Module Module_Calculation
 
     Private Function PayrollPayLines(ByVal db As MyDatabaseContext, ByVal datFirstDay As Date, ByVal datLastDay As Date) As IQueryable(Of PR_PayInformation)
         Return From p In db.PR_PayInformation
-               Where p.Main_CheckRegister.CheckType = 2 And Not p.Main_CheckRegister.CheckVoid.GetValueOrDefault And
+               Where p.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And Not p.Main_CheckRegister.CheckVoid.GetValueOrDefault And
                      p.Main_CheckRegister.CheckDate >= datFirstDay And p.Main_CheckRegister.CheckDate <= datLastDay
                Select p
     End Function
@@ -45,7 +45,7 @@ Partial Module Module_Calculation
             Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ObjectTrackingEnabled = False
                 Dim amounts = From d In db.PR_DeductionInformation
-                              Where d.IdDescription = CLng(DeductionId) And d.Main_CheckRegister.CheckType = 2 And
+                              Where d.IdDescription = CLng(DeductionId) And d.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And
                                     Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
                                     d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay And
                                     d.Main_CheckRegister.PR_EmployeeInfo.EmpType = CInt(EmployeeType)
@@ -215,7 +215,7 @@ Partial Module Module_Calculation
             Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ObjectTrackingEnabled = False
                 Dim rows = (From d In db.PR_DeductionInformation
-                            Where d.IdDescription = CLng(PR_DeductionDefault._FederalWT) And d.Main_CheckRegister.CheckType = 2 And
+                            Where d.IdDescription = CLng(PR_DeductionDefault._FederalWT) And d.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And
                                   Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
                                   d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay And
                                   d.Main_CheckRegister.PR_EmployeeInfo.EmpType = CInt(PR_EmployeeType._941)
@@ -439,7 +439,7 @@ Partial Module Module_Calculation
             Using db As New MyDatabaseContext(g_strConnectionString)
                 db.ObjectTrackingEnabled = False
                 Dim rows = (From d In db.PR_DeductionInformation
-                            Where d.IdDescription = PR_DeductionDefault._StateWT And d.Main_CheckRegister.CheckType = 2 And
+                            Where d.IdDescription = PR_DeductionDefault._StateWT And d.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And
                                   Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
                                   d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay
                             Select d.Amount, d.StateCode, d.Main_CheckRegister.CheckDate).ToList

@@ -18,7 +18,7 @@ Partial Module Module_Calculation
                 decResult = If((From target In db.Main_CheckRegister
                              From targetDed In db.PR_DeductionInformation
                              Where targetDed.PostID = target.Id AndAlso
-                             target.CheckType = 2 AndAlso
+                             target.CheckType = CheckTypeEnum.Wages AndAlso
                              target.GLPosted = 0 AndAlso
                              (target.CheckDate >= datBeginDate AndAlso target.CheckDate <= datEndDate) AndAlso
                              targetDed.IdDescription = idDeduction).

@@ -226,13 +226,13 @@ Partial Module Module_PayrollJournal
             employees = db.PR_EmployeeInfo.ToDictionary(Function(e) e.Id)
             departments = db.Main_Departments.ToDictionary(Function(d) d.Id, Function(d) d.DepartmentName & "")
             checks = (From c In db.Main_CheckRegister
-                      Where c.CheckType = 2 And Not c.CheckVoid.GetValueOrDefault And c.CheckDate >= datDate1 And c.CheckDate <= datDate2
+                      Where c.CheckType = CheckTypeEnum.Wages And Not c.CheckVoid.GetValueOrDefault And c.CheckDate >= datDate1 And c.CheckDate <= datDate2
                       Select c).ToList
             payLines = (From l In db.PR_PayInformation
-                        Where l.Main_CheckRegister.CheckType = 2 And l.Main_CheckRegister.CheckDate >= datDate1 And l.Main_CheckRegister.CheckDate <= datDate2
+                        Where l.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And l.Main_CheckRegister.CheckDate >= datDate1 And l.Main_CheckRegister.CheckDate <= datDate2
                         Select l).ToList.ToLookup(Function(l) l.PostID.GetValueOrDefault)
             deductions = (From d In db.PR_DeductionInformation
-                          Where d.Main_CheckRegister.CheckType = 2 And d.Main_CheckRegister.CheckDate >= datDate1 And d.Main_CheckRegister.CheckDate <= datDate2
+                          Where d.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And d.Main_CheckRegister.CheckDate >= datDate1 And d.Main_CheckRegister.CheckDate <= datDate2
                           Select d).ToList.ToLookup(Function(d) d.PostID.GetValueOrDefault)
         End Using
 

@@ -30,7 +30,7 @@ Partial Module Module_PostToGL
                                                 On p.Id Equals a.PostID
                                                 Where p.CheckDate >= datBeginDate And
                                                 p.CheckDate <= datEndDate And
-                                                p.CheckType = 3 And p.GLPosted = 0
+                                                p.CheckType = CheckTypeEnum.TaxDeposit And p.GLPosted = 0
                                                 Order By p.CheckDate
                                                 Select New With {.Id = p.Id, .GLPostedFlag = p.GLPosted, .BankAccountID = p.IdCheckingAccount, .CheckNumber = p.CheckNumber, .CheckAmount = p.CheckTotalAmount, .PayeeName = a.PR_TaxDepositPayeeInformation.PayeeName, .TaxAmount = a.TaxAmount, .TaxLiabilityName = a.IdDescription, .CheckDate = p.CheckDate}).ToList
 

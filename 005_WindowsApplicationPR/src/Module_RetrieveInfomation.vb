@@ -354,7 +354,7 @@ Module Module_RetrieveInfomation
                 dbContext.ObjectTrackingEnabled = False
                 Dim rows = (From d In dbContext.PR_DeductionInformation
                             Where d.IdDescription = lngDescriptionID And d.Main_CheckRegister.IdEmployee = EmployeeID And
-                                  d.Main_CheckRegister.CheckType = 2 And Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
+                                  d.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And Not d.Main_CheckRegister.CheckVoid.GetValueOrDefault And
                                   d.Main_CheckRegister.CheckDate >= datFirstDay And d.Main_CheckRegister.CheckDate <= datLastDay
                             Select d.Amount, d.StateCode).ToList
                 Return Math.Abs(rows.Where(Function(r) IsSameState(r.StateCode, strState)).Sum(Function(r) r.Amount.GetValueOrDefault))

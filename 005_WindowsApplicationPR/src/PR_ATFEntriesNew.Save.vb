@@ -25,7 +25,7 @@ Partial Friend Class PR_ATFEntriesNew
             Dim bPassViolationDKCK As Boolean = False
             Dim bPassViolationWTCL As Boolean = False
 
-            oNewCheck = New Main_CheckRegister With {.CheckType = 2, .PrEntryMethod = 2, .GLPosted = False}
+            oNewCheck = New Main_CheckRegister With {.CheckType = CheckTypeEnum.Wages, .PrEntryMethod = PR_TypeEntries._ATF, .GLPosted = False}
 
             With oNewCheck
                 .Id = idPrMainEntry

@@ -320,7 +320,7 @@ Friend Class PR_AddNewTaxDeposit
             '****************************************************************
             row = New Main_CheckRegister
             With row
-                .CheckType = 3
+                .CheckType = CheckTypeEnum.TaxDeposit
                 .PrEntryMethod = 4
                 .GLPosted = False
                 .UserID = CShort(g_UserID)

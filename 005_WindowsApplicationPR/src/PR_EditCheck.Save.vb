@@ -22,7 +22,7 @@ Partial Friend Class PR_EditCheck
             Dim _ICADeduction As Boolean = False
             Dim _EECADeduction As Boolean = False
             _PRCheck = New Main_CheckRegister
-            _PRCheck.CheckType = 2
+            _PRCheck.CheckType = CheckTypeEnum.Wages
             _PRCheck.PrEntryMethod = 0
             _PRCheck.GLPosted = False
             With _PRCheck

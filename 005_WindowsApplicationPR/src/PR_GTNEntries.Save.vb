@@ -22,7 +22,7 @@ Partial Class PR_GTNEntries
         lID = GetNextIdentityNumber("Main_CheckRegister")
 
         Try
-            Dim oCheck As New Main_CheckRegister With {.CheckType = 2, .PrEntryMethod = PR_TypeEntries._GTN, .GLPosted = False}
+            Dim oCheck As New Main_CheckRegister With {.CheckType = CheckTypeEnum.Wages, .PrEntryMethod = PR_TypeEntries._GTN, .GLPosted = False}
             With oCheck
                 'general info
                 .Id = lID

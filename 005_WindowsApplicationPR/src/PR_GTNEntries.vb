@@ -91,7 +91,7 @@ Partial Class PR_GTNEntries
         GetListEmploeeMaritalStatus(ComboBox3)
         GetListEmploeeMaritalStatus(ComboBox16)
 
-        CheckPayTypeTableSetup(1, C1FlexGrid4)
+        CheckPayTypeTableSetup(PR_TypeEntries._GTN, C1FlexGrid4)
         CheckPreTaxTableSetup(C1FlexGrid2)
         CheckMiscDeductionTableSetup(C1FlexGrid3, True)
         CheckInformationTableSetup(C1FlexGrid5)

@@ -91,9 +91,9 @@ Friend Class PR_LocalReport
                                         Order By p.CheckDate, p.Id).ToList()
 
             Dim L_LinQ_PayInfo = (From p In L_myDatabase.PR_PayInformation _
-                                 Where (p.Main_CheckRegister.CheckDate >= L_BegDate) And (p.Main_CheckRegister.CheckDate <= L_EndDate) And (p.Main_CheckRegister.CheckType = 2) And (p.Main_CheckRegister.CheckVoid = 0)).ToList()
+                                 Where (p.Main_CheckRegister.CheckDate >= L_BegDate) And (p.Main_CheckRegister.CheckDate <= L_EndDate) And (p.Main_CheckRegister.CheckType = CheckTypeEnum.Wages) And (p.Main_CheckRegister.CheckVoid = 0)).ToList()
             Dim L_LinQ_DeductInfo = (From p In L_myDatabase.PR_DeductionInformation _
-                                    Where (p.Main_CheckRegister.CheckDate >= L_BegDate) And (p.Main_CheckRegister.CheckDate <= L_EndDate) And (p.Main_CheckRegister.CheckType = 2) And (p.LocalID)).ToList()
+                                    Where (p.Main_CheckRegister.CheckDate >= L_BegDate) And (p.Main_CheckRegister.CheckDate <= L_EndDate) And (p.Main_CheckRegister.CheckType = CheckTypeEnum.Wages) And (p.LocalID)).ToList()
             ' The whole address and employee tables are loaded once; lookups below filter these
             ' lists in memory.
             Dim L_LinQ_addresslist = (From p In L_myDatabase.Main_AddressInfo).ToList()

@@ -44,7 +44,7 @@ Partial Class PR_NTGEntries
         GetCustomerStatesList(ComboBox7)    'emp state
 
         'setup t1x grid screen
-        CheckPayTypeTableSetup(3, C1FlexGrid4)
+        CheckPayTypeTableSetup(PR_TypeEntries._NTG, C1FlexGrid4)
         CheckInformationTableSetup(C1FlexGrid5)
         GetEmployeeInformation(C1FlexGrid6)
 

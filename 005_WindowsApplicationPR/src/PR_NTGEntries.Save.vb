@@ -19,8 +19,8 @@ Partial Class PR_NTGEntries
         int_id = GetNextIdentityNumber("dbo.Main_CheckRegister")
 
         Try
-            rc.CheckType = 2
-            rc.PrEntryMethod = 3
+            rc.CheckType = CheckTypeEnum.Wages
+            rc.PrEntryMethod = PR_TypeEntries._NTG
             rc.GLPosted = False
 
             With rc

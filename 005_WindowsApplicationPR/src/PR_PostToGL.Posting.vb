@@ -5,7 +5,7 @@ Partial Class PR_PostToGL
         Using db As New MyDatabaseContext(g_strConnectionString)
             db.ObjectTrackingEnabled = False
             Return (From c In db.Main_CheckRegister
-                    Where c.CheckType = 2 And c.CheckDate >= datFirstDay And c.CheckDate <= datLastDay And
+                    Where c.CheckType = CheckTypeEnum.Wages And c.CheckDate >= datFirstDay And c.CheckDate <= datLastDay And
                           Not c.GLPosted.GetValueOrDefault And Not c.CheckVoid.GetValueOrDefault).Any
         End Using
     End Function

@@ -131,7 +131,7 @@ Partial Class WA_IndustrialInsuranceReport
             AndAlso c.CheckType.Equals(2) AndAlso c.CheckVoid = 0 Order By c.CheckDate, c.Id Select c).ToList
             ' Pay lines are matched to their checks later through PostID.
             Dim prpayinfo = (From c In myentities.PR_PayInformation Where c.Main_CheckRegister.CheckDate >= dtmFrom And c.Main_CheckRegister.CheckDate <= dtmTo _
-            And c.Main_CheckRegister.CheckType = 2 And c.Main_CheckRegister.CheckVoid = 0 Select c).ToList
+            And c.Main_CheckRegister.CheckType = CheckTypeEnum.Wages And c.Main_CheckRegister.CheckVoid = 0 Select c).ToList
             Dim EmployeeInfo = (From c In myentities.PR_EmployeeInfo Select c).ToList
             Dim paytype = (From c In myentities.PR_PayType Select c).ToList
             Dim prPreTaxDeduction = (From c In myentities.PR_PreTaxDeduction Select c).ToList
