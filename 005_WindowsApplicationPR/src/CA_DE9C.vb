@@ -80,7 +80,7 @@ Partial Friend Class CA_DE9C
             Dim l_IDEmp As Long
 
             Dim p_EmployeeInfo = (From e In context.PR_EmployeeInfo
-                                  Where (e.SUI Or e.SWT) AndAlso e.EmpType <> 3
+                                  Where (e.SUI Or e.SWT) AndAlso e.EmpType <> PR_EmployeeType._1099
                                   Select id = e.Id, EmployeeClass = e.Class, EmployeeFName = e.FName, EmployeeLName = e.LName,
                                          EmployeeMInitial = e.MInitial, Temp = e.SSN, EmployeeSUI = e.SUI, EmployeeSWT = e.SWT).ToList()
 
@@ -88,7 +88,7 @@ Partial Friend Class CA_DE9C
                              Join pt In context.PR_PayType On p.IdDescription Equals pt.IdDescription
                              Where CDate(p.Main_CheckRegister.CheckDate) >= beginingOfPeriod And CDate(p.Main_CheckRegister.CheckDate) <= endOfPeriod AndAlso
                                    p.Main_CheckRegister.CheckType.Equals(2) And (p.SUICode = m_txtState Or p.StateOtherCode = m_txtState) And
-                                   p.PayType And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                   p.PayType And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                              Select empID = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.PostID, p.SUICode, p.StateCode,
                                     pt.SUI, pt.SWT, p.PayType, p.TaxMethod, p.TotalAmount).ToList()
 
@@ -96,7 +96,7 @@ Partial Friend Class CA_DE9C
                             Join pt In context.PR_PreTaxDeduction On p.IdDescription Equals pt.IdDescription
                             Where CDate(p.Main_CheckRegister.CheckDate) >= beginingOfPeriod And CDate(p.Main_CheckRegister.CheckDate) <= endOfPeriod AndAlso
                                   p.Main_CheckRegister.CheckType.Equals(2) And (p.SUICode = m_txtState Or p.StateOtherCode = m_txtState) And
-                                  p.PayType = False And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                  p.PayType = False And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                             Select empID = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.PostID, p.SUICode, p.StateCode,
                                    pt.SUI, pt.SWT, p.PayType, p.TaxMethod, p.TotalAmount).ToList()
 
@@ -104,7 +104,7 @@ Partial Friend Class CA_DE9C
             ' together per employee further down.
             Dim p_Deduction = (From c In context.Main_CheckRegister
                                Where CDate(c.CheckDate) >= beginingOfPeriod And CDate(c.CheckDate) <= endOfPeriod AndAlso
-                                     c.CheckType.Equals(2) AndAlso c.PR_EmployeeInfo.EmpType <> 3
+                                     c.CheckType.Equals(2) AndAlso c.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                Select empID = c.IdEmployee,
                                       Amount = (From d In context.PR_DeductionInformation
                                                 Where d.StateCode = m_txtState AndAlso d.IdDescription = 20 AndAlso d.PostID.Equals(c.Id)
@@ -113,7 +113,7 @@ Partial Friend Class CA_DE9C
             ' IdEmployee is nullable; .Value below requires every qualifying check to have one.
             Dim p_Employee = (From c In context.Main_CheckRegister
                               Where CDate(c.CheckDate) >= beginingOfPeriod And CDate(c.CheckDate) <= endOfPeriod AndAlso
-                                    c.CheckType.Equals(2) And c.PR_EmployeeInfo.EmpType <> 3
+                                    c.CheckType.Equals(2) And c.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                               Select c.IdEmployee Distinct).ToList()
 
             l_decSUIWages = 0

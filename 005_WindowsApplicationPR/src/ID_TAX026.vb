@@ -95,7 +95,7 @@ Friend Class ID_TAX026
             Dim ComSuiPercent As Single = GetStateSetupInfo(g_Year, g_strState, 2)
             '
             Dim query_EmployeeInfo = (From row In MyDatabaseContext.PR_EmployeeInfo
-                                      Where (row.SUI AndAlso row.EmpType <> 3)
+                                      Where (row.SUI AndAlso row.EmpType <> PR_EmployeeType._1099)
                                       Select New With {
                                         .id = row.Id,
                                         .EmployeeFName = row.FName,
@@ -111,7 +111,7 @@ Friend Class ID_TAX026
                                             AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                             And p.SUICode = strState _
                                             And p.PayType _
-                                            And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                            And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                         Select New With {
                                             .empID = p.Main_CheckRegister.IdEmployee,
                                             .CheckDate = p.Main_CheckRegister.CheckDate,
@@ -133,7 +133,7 @@ Friend Class ID_TAX026
                                              AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                              And (p.SUICode = strState Or p.StateOtherCode = strState) _
                                              And p.PayType = False _
-                                             And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                             And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                          Select New With {
                                             .empID = p.Main_CheckRegister.IdEmployee,
                                             .CheckDate = p.Main_CheckRegister.CheckDate,
@@ -150,7 +150,7 @@ Friend Class ID_TAX026
             Dim query_CheckRegister_Sum As List(Of Nullable(Of Long)) = (From rowY In MyDatabaseContext.Main_CheckRegister _
                                                                          Where rowY.CheckDate >= datQuarterFirstDay And rowY.CheckDate <= datQuarterLastDay _
                                                                              AndAlso rowY.CheckType.Equals(2) _
-                                                                             And rowY.PR_EmployeeInfo.EmpType <> 3
+                                                                             And rowY.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                     ).Select(Function(row) row.IdEmployee).Distinct.ToList
             ''
             Dim sum_Wage_ByPayType As Single = 0

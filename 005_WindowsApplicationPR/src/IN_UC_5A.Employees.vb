@@ -34,7 +34,7 @@ Partial Friend Class IN_UC_5A
             Dim objEncrypt As MainSecurityManager
             ' EE - Main Employee Information
             Dim rEE_Infos = (From d In db.PR_EmployeeInfo
-                             Where d.SUI AndAlso d.EmpType <> 3
+                             Where d.SUI AndAlso d.EmpType <> PR_EmployeeType._1099
                              Select New With {.id = d.Id, .EmployeeFName = d.FName, .EmployeeLName = d.LName, .EmployeeMInitial = d.MInitial, .Temp = d.SSN}).ToList
             ' SUI pay information of the quarter
             Dim rTotal_SUI_PayInfos = (From p In db.PR_PayInformation
@@ -44,7 +44,7 @@ Partial Friend Class IN_UC_5A
                                              p.Main_CheckRegister.CheckType.Equals(2) And
                                              p.SUICode = sCurState And
                                              p.PayType And
-                                             p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                             p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                        Select New With {.empID = p.Main_CheckRegister.IdEmployee, .CheckDate = p.Main_CheckRegister.CheckDate,
                                                         .PostID = p.PostID, .SUICode = p.SUICode, .SUI = pt.SUI, .PayType = p.PayType,
                                                         .TaxMethod = p.TaxMethod, .TotalAmount = p.TotalAmount,
@@ -58,7 +58,7 @@ Partial Friend Class IN_UC_5A
                                                 p.Main_CheckRegister.CheckType.Equals(2) And
                                                 (p.SUICode = sCurState Or p.StateOtherCode = sCurState) And
                                                 p.PayType = False And
-                                                p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                                p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                           Select New With {.empID = p.Main_CheckRegister.IdEmployee, .CheckDate = p.Main_CheckRegister.CheckDate,
                                                            .PostID = p.PostID, .SUICode = p.SUICode, .SUI = pt.SUI, .PayType = p.PayType,
                                                            .TaxMethod = p.TaxMethod, .TotalAmount = p.TotalAmount,
@@ -69,7 +69,7 @@ Partial Friend Class IN_UC_5A
                         Where d.CheckDate >= datQuarterFirstDay And
                               d.CheckDate <= datQuarterLastDay AndAlso
                               d.CheckType.Equals(2) And
-                              d.PR_EmployeeInfo.EmpType <> 3
+                              d.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                         Select d.IdEmployee).Distinct.ToList
 
             dblSUI = 0

@@ -26,7 +26,7 @@ Partial Module Module_Calculation
                             Function(target, targetDed) New With {.target = target, .targetDed = targetDed}) _
                             .Where(Function(x) x.target.CheckDate >= datFirstDay And
                                     x.target.CheckDate <= datLastDay And
-                                                                x.target.PR_EmployeeInfo.EmpType <> 3 AndAlso
+                                                                x.target.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso
                                                                 Not x.target.CheckVoid AndAlso
                                                                              x.target.CheckType.Equals(2) And (x.targetDed.StateCode = strState Or x.targetDed.StateCode = strCode) And
                                                                               x.targetDed.PostID = x.target.Id And x.targetDed.IdDescription = DeductionId) _

@@ -28,7 +28,7 @@ Partial Module Module_Calculation
             Dim decSum As Decimal? = (From target In db.Main_CheckRegister From targetDed In db.PR_DeductionInformation Where target.IdEmployee.Equals(strEmployeeID) And
                                 (target.CheckDate >= datFirstDay And
                                 target.CheckDate <= datLastDay) And
-                                target.PR_EmployeeInfo.EmpType <> 3 AndAlso
+                                target.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso
                                 Not target.CheckVoid AndAlso
                                 target.CheckType.Equals(2) And
                                 targetDed.StateCode = strState And

@@ -17,7 +17,7 @@ Partial Module Module_Calculation
                              From ded In db.PR_DeductionInformation
                              Where _
                              d.CheckDate >= datFirstDay And d.CheckDate <= datLastDay And
-                             d.PR_EmployeeInfo.EmpType <> 3 AndAlso Not d.CheckVoid AndAlso
+                             d.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso Not d.CheckVoid AndAlso
                              d.CheckType.Equals(2) And (ded.StateCode = strState Or ded.StateCode = strCode) And
                              ded.PostID = d.Id And
                              ded.IdDescription = DeductionId

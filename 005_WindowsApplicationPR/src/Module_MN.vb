@@ -29,7 +29,7 @@ Module Module_MN
 
             'get list of EIN employees
             Dim arrEmpInfo = (From EIN In dbMN.PR_EmployeeInfo
-                              Where EIN.SUI AndAlso EIN.EmpType <> 3
+                              Where EIN.SUI AndAlso EIN.EmpType <> PR_EmployeeType._1099
                               Select New With {.id = EIN.Id, .EmployeeFName = EIN.FName, .EmployeeLName = EIN.LName, .EmployeeMInitial = EIN.MInitial, .Temp = EIN.SSN}).ToList
 
             'get gross pay and taxable wage info 
@@ -38,7 +38,7 @@ Module Module_MN
                                  Where p.Main_CheckRegister.CheckDate >= datQuarterFirstDay And
                                  p.Main_CheckRegister.CheckDate <= datQuarterLastDay AndAlso
                                  p.Main_CheckRegister.CheckType.Equals(2) And
-                                 p.SUICode = strState And p.PayType And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                 p.SUICode = strState And p.PayType And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                  Select New With {.empID = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.PostID, p.SUICode, pt.SUI, p.PayType, p.TaxMethod, p.TotalAmount, p.RegHours, p.OTHours _
                                                   , .EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI
                                                  }).ToList
@@ -49,7 +49,7 @@ Module Module_MN
                                    Where p.Main_CheckRegister.CheckDate >= datQuarterFirstDay And
                                    p.Main_CheckRegister.CheckDate <= datQuarterLastDay AndAlso
                                    p.Main_CheckRegister.CheckType.Equals(2) And
-                                   (p.SUICode = strState Or p.StateOtherCode = strState) And p.PayType = False And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                   (p.SUICode = strState Or p.StateOtherCode = strState) And p.PayType = False And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                    Select New With {.empID = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.PostID, p.SUICode, pt.SUI, p.PayType, p.TaxMethod, p.TotalAmount, p.RegHours, p.OTHours _
                                                     , .EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI
                                                    }).ToList
@@ -59,7 +59,7 @@ Module Module_MN
                                    Where p.CheckDate >= datQuarterFirstDay And
                                    p.CheckDate <= datQuarterLastDay AndAlso
                                    p.CheckType.Equals(2) And
-                                   p.PR_EmployeeInfo.EmpType <> 3
+                                   p.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                    Select p.IdEmployee).Distinct.ToList
 
             Dim decContributionWage As Decimal = 0

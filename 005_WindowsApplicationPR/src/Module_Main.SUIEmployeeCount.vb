@@ -30,7 +30,7 @@ Partial Module Module_Main
                               Where C.CheckDate >= datFirstDay _
                                     And C.CheckDate <= datLastDay _
                                     And ee.SUI _
-                                    And ee.EmpType <> 3 _
+                                    And ee.EmpType <> PR_EmployeeType._1099 _
                                     And ee.Class.GetValueOrDefault <> 1 _
                                     And ee.Class.GetValueOrDefault <> 4 _
                                     And ee.Class.GetValueOrDefault <> 5 _
@@ -48,7 +48,7 @@ Partial Module Module_Main
                                           And C.CheckDate <= datLastDay.ToShortDateString _
                                           And ee.SUI _
                                           And ee.SUICode = strState _
-                                          And ee.EmpType <> 3 _
+                                          And ee.EmpType <> PR_EmployeeType._1099 _
                                     Select ee.Id).Distinct
 
           If qGet_Employees_SUI IsNot Nothing Then
@@ -65,7 +65,7 @@ Partial Module Module_Main
                                 Where C.CheckDate >= datFirstDay _
                                         And C.CheckDate <= datLastDay _
                                         And ee.SUI _
-                                        And ee.EmpType <> 3 _
+                                        And ee.EmpType <> PR_EmployeeType._1099 _
                                         And ee.Class = ClassEmployee _
                                     Select ee.Id, ee.SUICode).Distinct.AsEnumerable.Where(Function(e) IsSameState(e.SUICode, strState))
 

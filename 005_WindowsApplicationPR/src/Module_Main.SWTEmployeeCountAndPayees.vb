@@ -26,7 +26,7 @@ Partial Module Module_Main
                                             c.CheckDate <= datLastDay AndAlso
                                             e.StateCode.Equals(strState) AndAlso
                                             e.SWT AndAlso
-                                            e.EmpType <> 3
+                                            e.EmpType <> PR_EmployeeType._1099
                       Select e.Id Distinct
 
             If lst IsNot Nothing Then iTotal = lst.Count()

@@ -24,7 +24,7 @@ Module Module_NH
             ' Only employees flagged SUI and with EmpType other than 3 can appear in the grid.
             ' Temp holds the SSN as stored, before decryption.
             Dim qry_EmpInfo = From emp In _dbDataContext.PR_EmployeeInfo _
-                              Where emp.SUI AndAlso emp.EmpType <> 3 _
+                              Where emp.SUI AndAlso emp.EmpType <> PR_EmployeeType._1099 _
                               Select id = emp.Id, _
                                      EmployeeFName = emp.FName, _
                                      EmployeeMInitial = emp.MInitial, _
@@ -42,7 +42,7 @@ Module Module_NH
                                      And p.Main_CheckRegister.CheckDate <= datQuarterLastDay _
                                      AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                      And p.SUICode = strStateCode And p.PayType _
-                                     And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 _
+                                     And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 _
                                     Select empID = p.Main_CheckRegister.IdEmployee, _
                                             p.Main_CheckRegister.CheckDate, _
                                             p.PostID, _
@@ -63,7 +63,7 @@ Module Module_NH
                                      AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                      And (p.SUICode = strStateCode Or p.StateOtherCode = strStateCode) _
                                      And p.PayType = False _
-                                     And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 _
+                                     And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 _
                                     Select empID = p.Main_CheckRegister.IdEmployee, _
                                             p.Main_CheckRegister.CheckDate, _
                                             p.PostID, _
@@ -81,7 +81,7 @@ Module Module_NH
                               Where Main_CheckRegister.CheckDate >= datQuarterFirstDay _
                               And Main_CheckRegister.CheckDate <= datQuarterLastDay _
                               AndAlso Main_CheckRegister.CheckType.Equals(2) _
-                              And Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 _
+                              And Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 _
                              Select Main_CheckRegister.IdEmployee Distinct
             Dim lst_EmpIDs As List(Of Long?) = qry_Emp_Ids.ToList()
 

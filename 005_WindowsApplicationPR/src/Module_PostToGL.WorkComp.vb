@@ -20,7 +20,7 @@ Partial Module Module_PostToGL
 
             groupResult = From c In db.PR_PayInformation Where c.Main_CheckRegister.GLPosted = 0 _
                          AndAlso (c.Main_CheckRegister.CheckDate >= datFirstDay And c.Main_CheckRegister.CheckDate <= datLastDay) _
-                         AndAlso c.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 AndAlso c.Main_CheckRegister.PR_EmployeeInfo.WC _
+                         AndAlso c.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso c.Main_CheckRegister.PR_EmployeeInfo.WC _
                          AndAlso c.StateCode.Equals(strState) Group By c.WorkCompRate Into Group _
                          Select WorkCompRate, CheckGroup = Group
             For Each h As Object In groupResult

@@ -64,7 +64,7 @@ Partial Module Module_Report
                     Join p In db.PR_PayInformation On c.Id Equals p.PostID
                     Where CDate(c.CheckDate) >= CDate(strDate1) _
                             And CDate(c.CheckDate) <= CDate(strDate2) _
-                                And c.PR_EmployeeInfo.EmpType <> 3 And c.PR_EmployeeInfo.WC
+                                And c.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And c.PR_EmployeeInfo.WC
                     Select If(p.WorkCompRate Is Nothing, 0, p.WorkCompRate)).Distinct.OrderBy(Function(f) f)
 
             'Process child
@@ -101,7 +101,7 @@ Partial Module Module_Report
                         qryEmployeeList = (From payinfo In db.PR_PayInformation Where CDate(payinfo.Main_CheckRegister.CheckDate) >= CDate(strDate1) _
                                 And CDate(payinfo.Main_CheckRegister.CheckDate) <= CDate(strDate2) _
                                  And If(payinfo.WorkCompRate Is Nothing, 0, payinfo.WorkCompRate).Equals(objDistinctRate.Value) _
-                                 And payinfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 And payinfo.Main_CheckRegister.PR_EmployeeInfo.WC _
+                                 And payinfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And payinfo.Main_CheckRegister.PR_EmployeeInfo.WC _
                                 Select PayType = payinfo.PayType, PayMethod = payinfo.PayMethod, RegAmount = payinfo.RegAmount, _
                                                 RegHours = payinfo.RegHours, OTAmount = payinfo.OTAmount, OTHours = payinfo.OTHours, _
                                                 DTAmount = payinfo.DTAmount, DTHours = payinfo.DTHours, TotalAmount = payinfo.TotalAmount)
@@ -111,7 +111,7 @@ Partial Module Module_Report
                         qryEmployeeList = (From payinfo In db.PR_PayInformation Where CDate(payinfo.Main_CheckRegister.CheckDate) >= CDate(strDate1) _
                                 And CDate(payinfo.Main_CheckRegister.CheckDate) <= CDate(strDate2) _
                                  And If(payinfo.WorkCompRate Is Nothing, 0, payinfo.WorkCompRate).Equals(objDistinctRate.Value) And payinfo.IdDescription <> 5 _
-                                 And payinfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3 And payinfo.Main_CheckRegister.PR_EmployeeInfo.WC _
+                                 And payinfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And payinfo.Main_CheckRegister.PR_EmployeeInfo.WC _
                                  Select PayType = payinfo.PayType, PayMethod = payinfo.PayMethod, WCRate = payinfo.WorkCompRate, RegAmount = payinfo.RegAmount, _
                                                RegHours = payinfo.RegHours, OTAmount = payinfo.OTAmount, OTHours = payinfo.OTHours, _
                                                DTAmount = payinfo.DTAmount, DTHours = payinfo.DTHours, TotalAmount = payinfo.TotalAmount)

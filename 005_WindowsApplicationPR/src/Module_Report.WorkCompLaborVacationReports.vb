@@ -65,7 +65,7 @@ Partial Module Module_Report
                               Where
                                 CDate(p.CheckDate) >= CDate(strDate1) _
                                 And CDate(p.CheckDate) <= CDate(strDate2) _
-                                And p.PR_EmployeeInfo.EmpType <> 3 _
+                                And p.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 _
                                 And p.PR_EmployeeInfo.WC
                               Select New With {Key .employeeCode = p.IdEmployee, Key .employeeName = p.PR_EmployeeInfo.LName & ", " & p.PR_EmployeeInfo.FName}
 

@@ -13,7 +13,7 @@ Partial Module Module_WA
                 ' times in the range once.
                 lstEmployee = (From emp In db.PR_EmployeeInfo
                                Join ch In db.Main_CheckRegister On emp.Id Equals ch.IdEmployee
-                               Where (ch.CheckDate >= datFirstDay And ch.CheckDate <= datLastDay) AndAlso emp.SUI AndAlso emp.SUICode.Equals(GetStateCode(g_strState)) AndAlso emp.EmpType <> 3 AndAlso emp.Class = 1
+                               Where (ch.CheckDate >= datFirstDay And ch.CheckDate <= datLastDay) AndAlso emp.SUI AndAlso emp.SUICode.Equals(GetStateCode(g_strState)) AndAlso emp.EmpType <> PR_EmployeeType._1099 AndAlso emp.Class = 1
                                Select emp.Id).Distinct().ToList()
 
             Else
@@ -21,7 +21,7 @@ Partial Module Module_WA
                 ' employees.
                 lstEmployee = (From emp In db.PR_EmployeeInfo
                                Join ch In db.Main_CheckRegister On emp.Id Equals ch.IdEmployee
-                               Where (ch.CheckDate >= datFirstDay And ch.CheckDate <= datLastDay) AndAlso emp.SUI AndAlso emp.SUICode.Equals(GetStateCode(g_strState)) AndAlso emp.EmpType <> 3 AndAlso emp.Class <> 1
+                               Where (ch.CheckDate >= datFirstDay And ch.CheckDate <= datLastDay) AndAlso emp.SUI AndAlso emp.SUICode.Equals(GetStateCode(g_strState)) AndAlso emp.EmpType <> PR_EmployeeType._1099 AndAlso emp.Class <> 1
                                Select emp.Id).Distinct().ToList()
             End If
 

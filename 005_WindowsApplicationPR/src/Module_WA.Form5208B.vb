@@ -35,7 +35,7 @@ Partial Module Module_WA
             Dim lsCheckRegID As List(Of Long?)
 
             Dim lsEmloyeeInfo = (From ei As PR_EmployeeInfo In CCSDB.PR_EmployeeInfo
-                                 Where ei.SUI AndAlso ei.EmpType <> 3 AndAlso ei.Class <> 1
+                                 Where ei.SUI AndAlso ei.EmpType <> PR_EmployeeType._1099 AndAlso ei.Class <> 1
                                  Select New With {
                                      .id = ei.Id,
                                      .EmployeeFName = ei.FName,
@@ -50,7 +50,7 @@ Partial Module Module_WA
                             Where CDate(p.Main_CheckRegister.CheckDate) >= datFirstDay And CDate(p.Main_CheckRegister.CheckDate) <= datLastDay _
                                 AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                 And p.SUICode = strState And p.PayType _
-                                And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                             Select New With {
                                 .empID = p.Main_CheckRegister.IdEmployee,
                                 .CheckDate = p.Main_CheckRegister.CheckDate,
@@ -73,7 +73,7 @@ Partial Module Module_WA
                             Where CDate(p.Main_CheckRegister.CheckDate) >= datFirstDay And CDate(p.Main_CheckRegister.CheckDate) <= datLastDay _
                                 AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                 And p.SUICode = strState And p.PayType = False _
-                                And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                             Select New With {
                                 .empID = p.Main_CheckRegister.IdEmployee,
                                 .CheckDate = p.Main_CheckRegister.CheckDate,
@@ -91,7 +91,7 @@ Partial Module Module_WA
             '-GET ALL card number
             lsCheckRegID = (From p As Main_CheckRegister In CCSDB.Main_CheckRegister
                            Where CDate(p.CheckDate) >= datFirstDay And CDate(p.CheckDate) <= datLastDay _
-                               AndAlso p.CheckType.Equals(2) AndAlso p.PR_EmployeeInfo.EmpType <> 3 AndAlso p.PR_EmployeeInfo.Class <> 1
+                               AndAlso p.CheckType.Equals(2) AndAlso p.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso p.PR_EmployeeInfo.Class <> 1
                            Select p.IdEmployee).Distinct().ToList()
 
             Dim intTotalWorkingMinutes As Integer = 0

@@ -23,7 +23,7 @@ Partial Class NV_NUCS_4072
             Dim empID As Long
 
             Dim rgEmployeeInfos = (From p In dbContext.PR_EmployeeInfo
-                                   Where p.SUI AndAlso p.EmpType <> 3
+                                   Where p.SUI AndAlso p.EmpType <> PR_EmployeeType._1099
                                    Select New With {.id = p.Id, .EmployeeFName = p.FName, .EmployeeLName = p.LName, .EmployeeMInitial = p.MInitial, .Temp = p.SSN}).ToList
 
             Dim rgPayInformations = (From p In dbContext.PR_PayInformation
@@ -32,7 +32,7 @@ Partial Class NV_NUCS_4072
                                          AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                          And p.SUICode = strState _
                                          And p.PayType _
-                                         And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                         And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                      Select New With {.empID = p.Main_CheckRegister.IdEmployee, .CheckDate = p.Main_CheckRegister.CheckDate, .PostID = p.PostID, .SUICode = p.SUICode,
                                                       .SUI = pt.SUI, .PayType = p.PayType, .TaxMethod = p.TaxMethod, .TotalAmount = p.TotalAmount,
                                                       .IdDescription = p.IdDescription, .EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI}).ToList
@@ -45,7 +45,7 @@ Partial Class NV_NUCS_4072
                                           AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                           And (p.SUICode = strState Or p.StateOtherCode = strState) _
                                           And p.PayType = False _
-                                          And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                          And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                       Select New With {.empID = p.Main_CheckRegister.IdEmployee, .CheckDate = p.Main_CheckRegister.CheckDate, .PostID = p.PostID, .SUICode = p.SUICode,
                                                        .SUI = pt.SUI, .PayType = p.PayType, .TaxMethod = p.TaxMethod, .TotalAmount = p.TotalAmount,
                                                        .IdDescription = p.IdDescription, .EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI}).ToList
@@ -56,7 +56,7 @@ Partial Class NV_NUCS_4072
             Dim rgCheckRegisters = (From p In dbContext.Main_CheckRegister
                                     Where p.CheckDate >= datQuarterFirstDay And p.CheckDate <= datQuarterLastDay _
                                         AndAlso p.CheckType.Equals(2) _
-                                        And p.PR_EmployeeInfo.EmpType <> 3
+                                        And p.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                     Select p.IdEmployee Distinct).ToList
 
             Dim sngWages As Decimal = 0, sngTipsWage As Decimal = 0, sngTotalWage As Decimal = 0, sngTotalTipsWage As Decimal = 0

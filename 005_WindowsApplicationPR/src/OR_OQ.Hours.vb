@@ -34,7 +34,7 @@ Partial Class OR_OQ
                 Dim Registerlst = (From ch In _db.Main_CheckRegister
                                    Join p In _db.PR_PayInformation On ch.Id Equals p.PostID
                                    Where ch.CheckDate >= datFirstDay And ch.CheckDate <= datLastDay AndAlso Not ch.CheckVoid AndAlso ch.CheckType.Equals(2) And
-                                         ch.PR_EmployeeInfo.EmpType <> 3 And ch.PR_EmployeeInfo.SDI AndAlso p.PayType AndAlso p.StateCode.Equals(GetStateCode(g_strState))
+                                         ch.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And ch.PR_EmployeeInfo.SDI AndAlso p.PayType AndAlso p.StateCode.Equals(GetStateCode(g_strState))
                                    Select p.RegHours, p.IdDescription, p.OTHours, p.DTHours).ToList()
 
                 'Calculo para la suma de horas trabajadas

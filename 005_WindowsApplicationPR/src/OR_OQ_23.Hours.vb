@@ -26,7 +26,7 @@ Partial Friend Class OR_OQ_23
                         Join tblPayInfo In _MyDataBase.PR_PayInformation On tblCheck.Id Equals tblPayInfo.PostID
                         Where tblCheck.CheckDate >= datFirstDay And tblCheck.CheckDate <= datLastDay AndAlso Not tblCheck.CheckVoid AndAlso tblCheck.CheckType.Equals(2) _
                                                         And tblCheck.PR_EmployeeInfo.Class <> 1 _
-                                                        And tblCheck.PR_EmployeeInfo.EmpType <> 3 And tblCheck.PR_EmployeeInfo.SDI _
+                                                        And tblCheck.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And tblCheck.PR_EmployeeInfo.SDI _
                                                         AndAlso tblPayInfo.PayType AndAlso tblPayInfo.StateCode.Equals(GetStateCode(g_strState)) _
                         Select New With {Key tblPayInfo.RegHours,
                                          Key tblPayInfo.IdDescription,

@@ -40,7 +40,7 @@ Partial Class PR_940_20
                            On p.IdDescription Equals pt.IdDescription
                         Where (p.Main_CheckRegister.CheckDate >= datFirstDay And p.Main_CheckRegister.CheckDate <= datLastDay AndAlso
                                p.Main_CheckRegister.CheckType.Equals(2) And p.PayType And
-                               p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3)
+                               p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099)
                         Select New With {.empID = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.Id,
                                                p.SUICode, pt.FUTA, p.PayType, p.TaxMethod, p.TotalAmount, .EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI,
                                                .EmployeeFUTA = p.Main_CheckRegister.PR_EmployeeInfo.FUTA})
@@ -51,7 +51,7 @@ Partial Class PR_940_20
                            On p.IdDescription Equals pt.IdDescription
                         Where (p.Main_CheckRegister.CheckDate >= datFirstDay And p.Main_CheckRegister.CheckDate <= datLastDay AndAlso
                                p.Main_CheckRegister.CheckType.Equals(2) And p.PayType = False And
-                               p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3)
+                               p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099)
                         Select New With {.empID = p.Main_CheckRegister.IdEmployee, p.Main_CheckRegister.CheckDate, p.Id,
                                                p.SUICode, pt.FUTA, p.PayType, p.TaxMethod, p.TotalAmount, .EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI,
                                                .EmployeeFUTA = p.Main_CheckRegister.PR_EmployeeInfo.FUTA})

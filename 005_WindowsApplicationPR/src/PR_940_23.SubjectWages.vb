@@ -41,7 +41,7 @@ Partial Class PR_940_23
                                On p.IdDescription Equals pt.IdDescription
                            Where p.Main_CheckRegister.CheckDate >= datFirstDay And p.Main_CheckRegister.CheckDate <= datLastDay AndAlso
                                p.Main_CheckRegister.CheckType.Equals(2) And p.PayType And
-                               p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                               p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                            Order By p.Main_CheckRegister.CheckDate
                            Select empID = p.Main_CheckRegister.IdEmployee, CheckDate = p.Main_CheckRegister.CheckDate, p.Id, p.SUICode, pt.FUTA, pt.SUI, p.PayType,
                                p.TaxMethod, p.TotalAmount, EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI, EmployeeFUTA = p.Main_CheckRegister.PR_EmployeeInfo.FUTA
@@ -53,7 +53,7 @@ Partial Class PR_940_23
                               On p.IdDescription Equals pt.IdDescription
                           Where p.Main_CheckRegister.CheckDate >= datFirstDay And p.Main_CheckRegister.CheckDate <= datLastDay AndAlso
                               p.Main_CheckRegister.CheckType.Equals(2) And p.PayType = False And
-                              p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                              p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                           Order By p.Main_CheckRegister.CheckDate
                           Select empID = p.Main_CheckRegister.IdEmployee, CheckDate = p.Main_CheckRegister.CheckDate, p.Id, p.SUICode, pt.FUTA, pt.SUI, p.PayType,
                               p.TaxMethod, p.TotalAmount, EmployeeSUI = p.Main_CheckRegister.PR_EmployeeInfo.SUI, EmployeeFUTA = p.Main_CheckRegister.PR_EmployeeInfo.FUTA

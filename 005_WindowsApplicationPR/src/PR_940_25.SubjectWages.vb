@@ -55,7 +55,7 @@ Partial Friend Class PR_940_25
                   And p.Main_CheckRegister.CheckDate <= datLastDay _
                   AndAlso p.Main_CheckRegister.CheckType.Equals(2)) _
                     And p.PayType _
-                    And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                    And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                     Order By p.Main_CheckRegister.CheckDate
                     Select empID = p.Main_CheckRegister.IdEmployee,
                               CheckDate = p.Main_CheckRegister.CheckDate,
@@ -79,7 +79,7 @@ Partial Friend Class PR_940_25
        And p.Main_CheckRegister.CheckDate <= datLastDay _
        AndAlso p.Main_CheckRegister.CheckType.Equals(2)) _
          And p.PayType = False _
-         And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+         And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
          Order By p.Main_CheckRegister.CheckDate
                       Select empID = p.Main_CheckRegister.IdEmployee,
                               CheckDate = p.Main_CheckRegister.CheckDate,

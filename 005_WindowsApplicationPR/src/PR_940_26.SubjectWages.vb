@@ -33,7 +33,7 @@ Partial Friend Class PR_940_26
             Dim RegQuery = From PayInfo In db.PR_PayInformation
                             Join PayTp In db.PR_PayType On PayInfo.IdDescription Equals PayTp.IdDescription
                             Where PayInfo.Main_CheckRegister.CheckDate >= datFirstDay And PayInfo.Main_CheckRegister.CheckDate <= datLastDay _
-                                    AndAlso PayInfo.Main_CheckRegister.CheckType.Equals(2) And PayInfo.PayType And PayInfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                    AndAlso PayInfo.Main_CheckRegister.CheckType.Equals(2) And PayInfo.PayType And PayInfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                             Order By PayInfo.Main_CheckRegister.CheckDate
                             Select empID = PayInfo.Main_CheckRegister.IdEmployee, PayInfo.Main_CheckRegister.CheckDate, PayInfo.Id, PayInfo.SUICode,
                             PayTp.FUTA, PayTp.SUI, PayInfo.PayType, PayInfo.TaxMethod, PayInfo.TotalAmount, EmployeeSUI = PayInfo.Main_CheckRegister.PR_EmployeeInfo.SUI, EmployeeFUTA = PayInfo.Main_CheckRegister.PR_EmployeeInfo.FUTA
@@ -41,7 +41,7 @@ Partial Friend Class PR_940_26
             Dim DedQuery = From PayInfo In db.PR_PayInformation
                             Join PreTaxDed In db.PR_PreTaxDeduction On PayInfo.IdDescription Equals PreTaxDed.IdDescription
                             Where PayInfo.Main_CheckRegister.CheckDate >= datFirstDay And PayInfo.Main_CheckRegister.CheckDate <= datLastDay _
-                                    AndAlso PayInfo.Main_CheckRegister.CheckType.Equals(2) And PayInfo.PayType = False And PayInfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                    AndAlso PayInfo.Main_CheckRegister.CheckType.Equals(2) And PayInfo.PayType = False And PayInfo.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                             Order By PayInfo.Main_CheckRegister.CheckDate
                             Select empID = PayInfo.Main_CheckRegister.IdEmployee, PayInfo.Main_CheckRegister.CheckDate, PayInfo.Id, PayInfo.SUICode,
                             PreTaxDed.FUTA, PreTaxDed.SUI, PayInfo.PayType, PayInfo.TaxMethod, PayInfo.TotalAmount, EmployeeSUI = PayInfo.Main_CheckRegister.PR_EmployeeInfo.SUI, EmployeeFUTA = PayInfo.Main_CheckRegister.PR_EmployeeInfo.FUTA

@@ -71,13 +71,13 @@ Partial Class PR_EmployerAnnualSWTReport
             ' Employees with EmpType 3 are left out here and in every query below, so all four
             ' totals cover the same people.
             Dim ListEmp = (From e In db.PR_EmployeeInfo
-                           Where e.EmpType <> 3
+                           Where e.EmpType <> PR_EmployeeType._1099
                            Select New With {.id = e.Id, .EmployeeFWT = e.FWT, .EmployeeSWT = e.SWT}).ToList
             Dim ListEmp1 = (From p In db.PR_PayInformation
                             Join pt In db.PR_PayType On p.IdDescription Equals pt.IdDescription
                             Where CDate(p.Main_CheckRegister.CheckDate) >= iFromDate And CDate(p.Main_CheckRegister.CheckDate) <= iToDate AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                   And p.StateCode = StateConvert And p.PayType _
-                                  And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                  And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                             Select New With {.empID = p.Main_CheckRegister.IdEmployee, .CheckDate = p.Main_CheckRegister.CheckDate _
                                                                   , .PostID = p.PostID, .StateCode = p.StateCode, .FWT = pt.FWT, .SWT = pt.SWT _
                                                                   , .PayType = p.PayType, .TaxMethod = p.TaxMethod, .TotalAmount = p.TotalAmount}).ToList
@@ -86,7 +86,7 @@ Partial Class PR_EmployerAnnualSWTReport
                             Join pt In db.PR_PreTaxDeduction On p.IdDescription Equals pt.IdDescription
                             Where CDate(p.Main_CheckRegister.CheckDate) >= iFromDate And CDate(p.Main_CheckRegister.CheckDate) <= iToDate AndAlso p.Main_CheckRegister.CheckType.Equals(2) _
                                   And p.StateCode = StateConvert And p.PayType = False _
-                                  And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                  And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                             Select New With {.empID = p.Main_CheckRegister.IdEmployee, .CheckDate = p.Main_CheckRegister.CheckDate _
                                                                   , .PostID = p.PostID, .StateCode = p.StateCode, .FWT = pt.FWT, .SWT = pt.SWT _
                                                                   , .PayType = p.PayType, .TaxMethod = p.TaxMethod, .TotalAmount = p.TotalAmount}).ToList
@@ -94,7 +94,7 @@ Partial Class PR_EmployerAnnualSWTReport
                                Where CDate(d.Main_CheckRegister.CheckDate) >= iFromDate And CDate(d.Main_CheckRegister.CheckDate) <= iToDate _
                                      And d.IdDescription.Equals(20) AndAlso d.Main_CheckRegister.CheckType.Equals(2) _
                                      And d.StateCode = StateConvert _
-                                     And d.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                                     And d.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                Select New With {.empID = d.Main_CheckRegister.IdEmployee, .CheckDate = d.Main_CheckRegister.CheckDate _
                                                                              , .PostID = d.PostID _
                                                                              , .Amount = d.Amount}).ToList
@@ -102,7 +102,7 @@ Partial Class PR_EmployerAnnualSWTReport
             ' SUI whose SUICode is the chosen state. Pay lines for this state that belong to
             ' anyone else are never totaled.
             Dim ListEmpIDs As List(Of Long?) = (From c In db.Main_CheckRegister
-                                                Where c.CheckDate >= iFromDate And c.CheckDate <= iToDate AndAlso c.CheckType.Equals(2) And c.PR_EmployeeInfo.EmpType <> 3 And c.PR_EmployeeInfo.SUI And c.PR_EmployeeInfo.SUICode = StateConvert
+                                                Where c.CheckDate >= iFromDate And c.CheckDate <= iToDate AndAlso c.CheckType.Equals(2) And c.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And c.PR_EmployeeInfo.SUI And c.PR_EmployeeInfo.SUICode = StateConvert
                                                 Select EmpIdValue = c.IdEmployee).Distinct.ToList
 
             If ListEmpIDs.Count > 0 Then

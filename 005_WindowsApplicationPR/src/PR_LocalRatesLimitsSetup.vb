@@ -390,7 +390,7 @@ Partial Friend Class PR_LocalRatesLimitsSetup
                                   Join check In dbcon.PR_DeductionInformation On d.Id Equals check.PostID
                                   Where d.CheckDate.Value.Year = g_Year AndAlso Not d.CheckVoid AndAlso
                     d.CheckType = CheckTypeEnum.Wages And
-                    d.PR_EmployeeInfo.EmpType <> 3 AndAlso
+                    d.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso
                     check.LocalID = rateInfo.IdLocalCode
                                   Select check.StateCode, check.IdDescription, check.PR_LocalityCode.TaxCode, check.Amount).ToList
 

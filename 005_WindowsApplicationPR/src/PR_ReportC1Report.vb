@@ -296,7 +296,7 @@ Friend Class PR_ReportC1Report
                 ' A null comp rate becomes 0, and FldCol8 and FldCol10 are always 0. Property
                 ' names become column names, so they must match the fields in the layout.
                 Dim records = (From c In db.Main_CheckRegister _
-                               Where c.CheckDate >= datDate1 And c.CheckDate <= datDate2 AndAlso c.CheckType.Equals(3) And c.PR_EmployeeInfo.EmpType <> 3 _
+                               Where c.CheckDate >= datDate1 And c.CheckDate <= datDate2 AndAlso c.CheckType.Equals(3) And c.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 _
                                And c.PR_EmployeeInfo.WC _
                                Join p In db.PR_PayInformation On c.Id Equals p.PostID _
                                Select New With {
