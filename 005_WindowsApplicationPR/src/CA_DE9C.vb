@@ -107,7 +107,7 @@ Partial Friend Class CA_DE9C
                                      c.CheckType.Equals(2) AndAlso c.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                                Select empID = c.IdEmployee,
                                       Amount = (From d In context.PR_DeductionInformation
-                                                Where d.StateCode = m_txtState AndAlso d.IdDescription = 20 AndAlso d.PostID.Equals(c.Id)
+                                                Where d.StateCode = m_txtState AndAlso d.IdDescription = PR_DeductionDefault._StateWT AndAlso d.PostID.Equals(c.Id)
                                                 Select d.Amount).Sum()).ToList()
 
             ' IdEmployee is nullable; .Value below requires every qualifying check to have one.

@@ -18,19 +18,19 @@ Partial Module Module_Calculation
 
             If Not deductionInfoQuery Is Nothing Then
                 For Each deductionInfoItem In deductionInfoQuery
-                    If deductionInfoItem.IdDescription = 15 Then 'Federal Withholding Tax
+                    If deductionInfoItem.IdDescription = PR_DeductionDefault._FederalWT Then 'Federal Withholding Tax
                         dblFWHAmount += deductionInfoItem.Amount
-                    ElseIf deductionInfoItem.IdDescription = 16 Then 'Social Security
+                    ElseIf deductionInfoItem.IdDescription = PR_DeductionDefault._SocialSecurity Then 'Social Security
                         dblSSAmount += deductionInfoItem.Amount
-                    ElseIf deductionInfoItem.IdDescription = 17 Then 'Medicare Tax
+                    ElseIf deductionInfoItem.IdDescription = PR_DeductionDefault._Medicare Then 'Medicare Tax
                         dblMedAmount += deductionInfoItem.Amount
-                    ElseIf deductionInfoItem.IdDescription = 20 Then 'State Withholding Tax
+                    ElseIf deductionInfoItem.IdDescription = PR_DeductionDefault._StateWT Then 'State Withholding Tax
                         dblSWTAmount += deductionInfoItem.Amount
-                    ElseIf deductionInfoItem.IdDescription = 21 Then 'State Other
+                    ElseIf deductionInfoItem.IdDescription = PR_DeductionDefault._StateOther Then 'State Other
                         dblStateOtherAmount += deductionInfoItem.Amount
-                    ElseIf deductionInfoItem.IdDescription = 22 Then 'Local Withholding Tax
+                    ElseIf deductionInfoItem.IdDescription = PR_DeductionDefault._Local Then 'Local Withholding Tax
                         dblLocalAmount += deductionInfoItem.Amount
-                    ElseIf deductionInfoItem.IdDescription = 23 Then 'Other Local Withholding
+                    ElseIf deductionInfoItem.IdDescription = PR_DeductionDefault._LocalOther Then 'Other Local Withholding
                         dblOtherLocalAmount += deductionInfoItem.Amount
                     Else
                         ' Any IdDescription not listed above is counted here, so every row for the

@@ -58,11 +58,11 @@ Module Module_NY
             ' are left out.
             Dim listCheckRegisterWithDeduction = (From misc In dataContext.Main_CheckRegister
                                                   Join ded In dataContext.PR_DeductionInformation On misc.Id Equals ded.PostID
-                                                  Where misc.CheckDate >= datFirstDay And misc.CheckDate <= datLastDay And misc.CheckVoid = Not True And misc.CheckType = CheckTypeEnum.Wages And misc.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And ded.StateCode = strNYStateCode And ((ded.IdDescription = 20) Or (ded.IdDescription = 22) Or (ded.IdDescription = 23))
+                                                  Where misc.CheckDate >= datFirstDay And misc.CheckDate <= datLastDay And misc.CheckVoid = Not True And misc.CheckType = CheckTypeEnum.Wages And misc.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 And ded.StateCode = strNYStateCode And ((ded.IdDescription = PR_DeductionDefault._StateWT) Or (ded.IdDescription = PR_DeductionDefault._Local) Or (ded.IdDescription = PR_DeductionDefault._LocalOther))
                                   Select ded.StateCode, ded.IdDescription, ded.PR_LocalityCode.TaxCode, ded.Amount).ToList
             For i = 0 To listCheckRegisterWithDeduction.Count - 1
                 If listCheckRegisterWithDeduction(i).StateCode = strNYStateCode Then
-                    If listCheckRegisterWithDeduction(i).IdDescription = 20 Then
+                    If listCheckRegisterWithDeduction(i).IdDescription = PR_DeductionDefault._StateWT Then
                         dblNYStateTaxWithheld = dblNYStateTaxWithheld + listCheckRegisterWithDeduction(i).Amount
                     Else
                         ' Descriptions 22 and 23 are sorted by locality code, so a row with no
