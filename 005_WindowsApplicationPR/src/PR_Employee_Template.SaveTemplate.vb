@@ -20,59 +20,59 @@ Partial Class PR_Employee_Template
 
                 ' Matches every Employee element anywhere in the document, not only direct
                 ' children of the root.
-                Dim Jitso = From lngFavProgs In xmlDoc.Descendants("Employee")
+                Dim employeeElements = From employee In xmlDoc.Descendants("Employee")
 
-                                For Each Jits In Jitso
+                                For Each employeeElement In employeeElements
                                     ' Each write goes through the whole Employee sequence, so it
                                     ' sets the first child with that name found across all
                                     ' Employee elements. The loop repeats the same writes once per
                                     ' Employee. SelectedIndex is stored as text, "-1" when nothing
                                     ' is selected.
-                                    Jitso.Elements("A").Value = ComboBox2.SelectedIndex
-                                    Jitso.Elements("B").Value = TextBox7.Text & ""
-                                    Jitso.Elements("C").Value = ComboBox1.Text & ""
-                                    Jitso.Elements("D").Value = MaskedTextBox2.Text & ""
-                                    Jitso.Elements("E").Value = TextBox9.Text & ""
-                                    Jitso.Elements("F").Value = ComboBox3.SelectedIndex
-                                    Jitso.Elements("G").Value = ComboBox16.SelectedIndex
-                                    Jitso.Elements("H").Value = ComboBox4.SelectedIndex
+                                    employeeElements.Elements("A").Value = ComboBox2.SelectedIndex
+                                    employeeElements.Elements("B").Value = TextBox7.Text & ""
+                                    employeeElements.Elements("C").Value = ComboBox1.Text & ""
+                                    employeeElements.Elements("D").Value = MaskedTextBox2.Text & ""
+                                    employeeElements.Elements("E").Value = TextBox9.Text & ""
+                                    employeeElements.Elements("F").Value = ComboBox3.SelectedIndex
+                                    employeeElements.Elements("G").Value = ComboBox16.SelectedIndex
+                                    employeeElements.Elements("H").Value = ComboBox4.SelectedIndex
                                     ' Flags are stored as the literal strings "True" and "False".
-                                    Jitso.Elements("I").Value = IIf(CheckBox22.Checked = True, "True", "False")
-                                    Jitso.Elements("J").Value = IIf(CheckBox2.Checked = True, "True", "False")
-                                    Jitso.Elements("K").Value = IIf(CheckBox5.Checked = True, "True", "False")
-                                    Jitso.Elements("L").Value = IIf(CheckBox3.Checked = True, "True", "False")
-                                    Jitso.Elements("M").Value = IIf(CheckBox4.Checked = True, "True", "False")
-                                    Jitso.Elements("N").Value = IIf(CheckBox7.Checked = True, "True", "False")
-                                    Jitso.Elements("O").Value = IIf(CheckBox8.Checked = True, "True", "False")
-                                    Jitso.Elements("P").Value = IIf(CheckBox6.Checked = True, "True", "False")
-                                    Jitso.Elements("Q").Value = IIf(CheckBox9.Checked = True, "True", "False")
-                                    Jitso.Elements("R").Value = IIf(CheckBox10.Checked = True, "True", "False")
-                                    Jitso.Elements("S").Value = IIf(CheckBox11.Checked = True, "True", "False")
-                                    Jitso.Elements("T").Value = IIf(CheckBox14.Checked = True, "True", "False")
-                                    Jitso.Elements("U").Value = IIf(CheckBox12.Checked = True, "True", "False")
-                                    Jitso.Elements("V").Value = IIf(CheckBox15.Checked = True, "True", "False")
-                                    Jitso.Elements("W").Value = IIf(CheckBox13.Checked = True, "True", "False")
-                                    Jitso.Elements("X").Value = TextBox13.Text & ""
-                                    Jitso.Elements("Y").Value = IIf(CheckBox1.Checked = True, "True", "False")
-                                    Jitso.Elements("Z").Value = ComboBox9.SelectedIndex
-                                    Jitso.Elements("AA").Value = ComboBox10.SelectedIndex
-                                    Jitso.Elements("AB").Value = ComboBox11.SelectedIndex
+                                    employeeElements.Elements("I").Value = IIf(CheckBox22.Checked = True, "True", "False")
+                                    employeeElements.Elements("J").Value = IIf(CheckBox2.Checked = True, "True", "False")
+                                    employeeElements.Elements("K").Value = IIf(CheckBox5.Checked = True, "True", "False")
+                                    employeeElements.Elements("L").Value = IIf(CheckBox3.Checked = True, "True", "False")
+                                    employeeElements.Elements("M").Value = IIf(CheckBox4.Checked = True, "True", "False")
+                                    employeeElements.Elements("N").Value = IIf(CheckBox7.Checked = True, "True", "False")
+                                    employeeElements.Elements("O").Value = IIf(CheckBox8.Checked = True, "True", "False")
+                                    employeeElements.Elements("P").Value = IIf(CheckBox6.Checked = True, "True", "False")
+                                    employeeElements.Elements("Q").Value = IIf(CheckBox9.Checked = True, "True", "False")
+                                    employeeElements.Elements("R").Value = IIf(CheckBox10.Checked = True, "True", "False")
+                                    employeeElements.Elements("S").Value = IIf(CheckBox11.Checked = True, "True", "False")
+                                    employeeElements.Elements("T").Value = IIf(CheckBox14.Checked = True, "True", "False")
+                                    employeeElements.Elements("U").Value = IIf(CheckBox12.Checked = True, "True", "False")
+                                    employeeElements.Elements("V").Value = IIf(CheckBox15.Checked = True, "True", "False")
+                                    employeeElements.Elements("W").Value = IIf(CheckBox13.Checked = True, "True", "False")
+                                    employeeElements.Elements("X").Value = TextBox13.Text & ""
+                                    employeeElements.Elements("Y").Value = IIf(CheckBox1.Checked = True, "True", "False")
+                                    employeeElements.Elements("Z").Value = ComboBox9.SelectedIndex
+                                    employeeElements.Elements("AA").Value = ComboBox10.SelectedIndex
+                                    employeeElements.Elements("AB").Value = ComboBox11.SelectedIndex
                                     ' Values come from row 1 of each grid, with columns counted
                                     ' from 1. Appending "" turns an empty cell (Nothing) into an
                                     ' empty string and any other cell value into its text.
-                                    Jitso.Elements("AC").Value = C1FlexGrid4(1, 1) & ""
-                                    Jitso.Elements("AD").Value = C1FlexGrid4(1, 2) & ""
-                                    Jitso.Elements("AE").Value = C1FlexGrid4(1, 3) & ""
-                                    Jitso.Elements("AF").Value = C1FlexGrid4(1, 4) & ""
-                                    Jitso.Elements("AG").Value = C1FlexGrid4(1, 5) & ""
-                                    Jitso.Elements("AH").Value = C1FlexGrid1(1, 1) & ""
-                                    Jitso.Elements("AI").Value = C1FlexGrid1(1, 2) & ""
-                                    Jitso.Elements("AJ").Value = C1FlexGrid1(1, 3) & ""
-                                    Jitso.Elements("AK").Value = C1FlexGrid2(1, 1) & ""
-                                    Jitso.Elements("AL").Value = C1FlexGrid2(1, 2) & ""
-                                    Jitso.Elements("AM").Value = C1FlexGrid2(1, 3) & ""
-                                    Jitso.Elements("AN").Value = C1FlexGrid2(1, 4) & ""
-                                    Jitso.Elements("AO").Value = C1FlexGrid2(1, 5) & ""
+                                    employeeElements.Elements("AC").Value = C1FlexGrid4(1, 1) & ""
+                                    employeeElements.Elements("AD").Value = C1FlexGrid4(1, 2) & ""
+                                    employeeElements.Elements("AE").Value = C1FlexGrid4(1, 3) & ""
+                                    employeeElements.Elements("AF").Value = C1FlexGrid4(1, 4) & ""
+                                    employeeElements.Elements("AG").Value = C1FlexGrid4(1, 5) & ""
+                                    employeeElements.Elements("AH").Value = C1FlexGrid1(1, 1) & ""
+                                    employeeElements.Elements("AI").Value = C1FlexGrid1(1, 2) & ""
+                                    employeeElements.Elements("AJ").Value = C1FlexGrid1(1, 3) & ""
+                                    employeeElements.Elements("AK").Value = C1FlexGrid2(1, 1) & ""
+                                    employeeElements.Elements("AL").Value = C1FlexGrid2(1, 2) & ""
+                                    employeeElements.Elements("AM").Value = C1FlexGrid2(1, 3) & ""
+                                    employeeElements.Elements("AN").Value = C1FlexGrid2(1, 4) & ""
+                                    employeeElements.Elements("AO").Value = C1FlexGrid2(1, 5) & ""
 
                                 Next
 
