@@ -27,7 +27,7 @@ Partial Class PR_943_24
         Dim dblFederalTaxWithHold As Decimal
         Dim n As Integer
         Dim i As Integer
-        Dim dateDishijem As Date
+        Dim dateOfDay As Date
         Try
             ' Fills the five grids by month and day. The tax below is worked out from these grids
             ' alone.
@@ -60,8 +60,8 @@ Partial Class PR_943_24
 
                         ' Withholding is fetched for a single day, since the first and last dates
                         ' are the same.
-                        dateDishijem = Date.Parse(n.ToString + "." + i.ToString + "." + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
-                        dblFederalTaxWithHold = GetFederalDeductionAmount(dateDishijem, dateDishijem, PR_DeductionDefault._FederalWT, PR_EmployeeType._943)
+                        dateOfDay = Date.Parse(n.ToString + "." + i.ToString + "." + g_Year.ToString, System.Globalization.CultureInfo.InvariantCulture)
+                        dblFederalTaxWithHold = GetFederalDeductionAmount(dateOfDay, dateOfDay, PR_DeductionDefault._FederalWT, PR_EmployeeType._943)
                         ' The day's tax is rounded to cents here, so the monthly and yearly sums
                         ' add up rounded days. For example, 100.004 + 20 becomes 120.00.
                         dblTaxLiabForMonth = FormatNumber(dblTaxLiabForMonth + dblFederalTaxWithHold, 2)
