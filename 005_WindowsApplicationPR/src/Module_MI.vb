@@ -30,7 +30,7 @@ Module Module_MI
         Dim decRegAmountTotal As Decimal
         Dim dr1028s() As DataRow
         Dim dr1028as() As DataRow
-        Dim drcaqh() As DataRow
+        Dim drDocToWork() As DataRow
         Dim drLobBasic() As DataRow
         Dim mysecurity As WELSANOR.MainSecurityManager
         '100720 check for 1028 
@@ -107,36 +107,36 @@ Module Module_MI
                                     For x2 As Integer = 0 To dr1028as.GetUpperBound(0)
 
                                         strTemp = "regkey =" & dr1028as(x2).Item(0).ToString
-                                        drcaqh = dt28A_doctowork.Select(strTemp, "")
+                                        drDocToWork = dt28A_doctowork.Select(strTemp, "")
                                         ' Reset for each filing. For example, filings of 100.00
                                         ' and 50.25 give a provider total of 150.25.
                                         decRegAmount = 0
 
-                                        For y2 As Integer = 0 To drcaqh.GetUpperBound(0)
+                                        For y2 As Integer = 0 To drDocToWork.GetUpperBound(0)
 
                                             ' Column 20 decides which table judges the registrant:
                                             ' when true, column 5 of the LOB basic row; otherwise
                                             ' column 7 of the work-flow row compared with
                                             ' blnToSubmit.
-                                            If CBool(drcaqh(y2)(20)) Then
+                                            If CBool(drDocToWork(y2)(20)) Then
                                                 'Registrant type
-                                                strTemp = "provider_key = " & drcaqh(y2)(19).ToString
+                                                strTemp = "provider_key = " & drDocToWork(y2)(19).ToString
                                                 drLobBasic = dt28A_doctoslobasic.Select(strTemp)
                                                 ' Column 19 of the provider row must be true in both
                                                 ' branches; a set re-credential flag skips the
                                                 ' per-registrant check but not this one.
                                                 If CBool(dr1028s(0)(19)) AndAlso (blnIsEnrollmentReCredential OrElse (drLobBasic.Length > 0 AndAlso drLobBasic(0)(5))) Then
-                                                    decRegAmount += drcaqh(y2)(11)
+                                                    decRegAmount += drDocToWork(y2)(11)
                                                 End If
                                             Else
                                                 'Registrant type
-                                                strTemp = "provider_key = " & drcaqh(y2)(19).ToString
+                                                strTemp = "provider_key = " & drDocToWork(y2)(19).ToString
                                                 drLobBasic = dt28_doctowork.Select(strTemp)
                                                 ' Only the value 2 in column 1 clears blnToSubmit;
                                                 ' any other value sets it.
                                                 If drLobBasic.Length > 0 Then blnToSubmit = IIf(drLobBasic(0)(1) = 2, False, True)
                                                 If CBool(dr1028s(0)(19)) AndAlso (blnIsEnrollmentReCredential OrElse (drLobBasic.Length > 0 AndAlso drLobBasic(0)(7) = blnToSubmit)) Then
-                                                    decRegAmount += drcaqh(y2)(11)
+                                                    decRegAmount += drDocToWork(y2)(11)
                                                 End If
                                             End If
 
