@@ -2,7 +2,6 @@ Imports C1.C1Pdf
 Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Linq
 Imports System.Math
-Imports WelteLin
 Imports System.Data.Linq.SqlClient
 Imports System.Data.SqlClient
 

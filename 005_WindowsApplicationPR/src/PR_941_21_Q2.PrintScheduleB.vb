@@ -1,6 +1,5 @@
 Imports System.Drawing.Printing
 Imports System.Math
-Imports scratch
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1List
 Imports C1.Win.C1Command
