@@ -90,8 +90,7 @@ Partial Module Module_Main
         Try
             ' The scalar is the CheckDate of the first row whose Id is above IdChecking, taken in
             ' ascending Id order.
-            Dim values_ As Date = CDate(Adapter_.QueryDBForScalar("Select CheckDate from PR_Job_AuditCheckListDetails where Id > " & IdChecking & " order by Id asc"))
-            Return values_
+            Return CDate(Adapter_.QueryDBForScalar("Select CheckDate from PR_Job_AuditCheckListDetails where Id > " & IdChecking & " order by Id asc"))
         Catch es As Exception
             ' Any exception falls back to today's date.
             Return Date.Today
