@@ -28,7 +28,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(3, 0).Text = "Less State Tax Deposited to Date"
         ' Withholding deposits are read from key 3 of the hashtable. Employer-tax deposits are
         ' read from key 4 below.
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(4, 0).Text = "State Tax 941 Income Tax - Withholding Balance Due"
         ' The balance is worked out from the two-decimal text already in rows 2 and 3, not from
         ' the Decimal inputs, so it uses the rounded figures shown on the report.
@@ -49,7 +49,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(8, 2).Text = FormatNumber((Double.Parse(subjtable3.Cells(6, 2).Text) + Double.Parse(subjtable3.Cells(7, 2).Text)), 2).ToString
         subjtable3.Rows(8).Style.FontBold = True
         subjtable3.Cells(9, 0).Text = "Less Deposits to Date"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(10, 0).Text = "State Employer Taxes Remaining Balance"
         subjtable3.Cells(10, 2).Text = FormatNumber((Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text)), 2).ToString
         subjtable3.Rows(10).Style.FontBold = True
@@ -130,7 +130,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(2).Style.FontBold = True
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
         subjtable3.Cells(3, 0).Text = "Less State Tax Deposited to Date"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(4, 0).Text = "State Tax 941 Income Tax - Withholding Balance Due"
         ' As in the NM section, this works from the rounded text in rows 2 and 3.
         subjtable3.Cells(4, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(2, 2).Text) - Double.Parse(subjtable3.Cells(3, 2).Text), 2).ToString
@@ -147,7 +147,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(8, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(6, 2).Text) + Double.Parse(subjtable3.Cells(7, 2).Text), 2).ToString
         subjtable3.Rows(8).Style.FontBold = True
         subjtable3.Cells(9, 0).Text = "Less Deposits to Date"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(10, 0).Text = "State Employer Taxes Remaining Balance"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString
         subjtable3.Rows(10).Style.FontBold = True
@@ -176,7 +176,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(2).Style.FontBold = True
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
         subjtable3.Cells(3, 0).Text = "Less State Tax Deposited to Date"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(4, 0).Text = "State Tax 941 Income Tax - Withholding Balance Due"
         subjtable3.Cells(4, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(2, 2).Text) - Double.Parse(subjtable3.Cells(3, 2).Text), 2).ToString
         subjtable3.Rows(4).Style.FontBold = True
@@ -191,7 +191,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(8, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(6, 2).Text) + Double.Parse(subjtable3.Cells(7, 2).Text), 2).ToString
         subjtable3.Rows(8).Style.FontBold = True
         subjtable3.Cells(9, 0).Text = "Less Deposits to Date"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(10, 0).Text = "State Employer Taxes Remaining Balance"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString
         subjtable3.Rows(10).Style.FontBold = True

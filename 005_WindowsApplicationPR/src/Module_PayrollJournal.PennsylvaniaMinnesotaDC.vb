@@ -41,7 +41,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
 
         subjtable3.Cells(3, 0).Text = "3. AMOUNTS PAID:"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
 
         subjtable3.Cells(4, 0).Text = "4. BALANCE DUE:"
         ' Parses the rounded text of rows 1 and 3 rather than the raw values, so the balance
@@ -71,7 +71,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(9, 0).Text = "8. AMOUNT PAID FOR OTHER UNEMPLOYMENT COMPENSATION STATE(S)"
         ' Key 4 of htTaxDepositAmounts holds the unemployment deposits and key 3 the withholding
         ' deposits. Both payment rows depend on these keys.
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(10, 0).Text = "9. TOTAL OF OTHER UNEMPLOYMENT COMPENSATION STATE(S) BALANCE DUE:"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString
@@ -116,7 +116,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
 
         subjtable3.Cells(3, 0).Text = "3. AMOUNTS PAID:"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
 
         ' Uses row 1 (withheld) and row 3 (paid). Row 2 holds the same value as row 1.
         subjtable3.Cells(4, 0).Text = "4. BALANCE DUE:"
@@ -137,7 +137,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(8).Style.FontBold = True
 
         subjtable3.Cells(9, 0).Text = "8. AMOUNT PAID FOR OTHER UNEMPLOYMENT COMPENSATION STATE(S)"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(10, 0).Text = "9. TOTAL OF OTHER UNEMPLOYMENT COMPENSATION STATE(S) BALANCE DUE:"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString
@@ -180,7 +180,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
 
         subjtable3.Cells(3, 0).Text = "3. AMOUNTS PAID:"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
 
         subjtable3.Cells(4, 0).Text = "4. BALANCE DUE:"
         subjtable3.Cells(4, 2).Text = FormatNumber((Double.Parse(subjtable3.Cells(1, 2).Text) - Double.Parse(subjtable3.Cells(3, 2).Text)), 2).ToString
@@ -201,7 +201,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(8).Style.FontBold = True
 
         subjtable3.Cells(9, 0).Text = "8. AMOUNT PAID FOR OTHER UNEMPLOYMENT COMPENSATION STATE(S)"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(10, 0).Text = "9. TOTAL OF OTHER UNEMPLOYMENT COMPENSATION STATE(S) BALANCE DUE:"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString
@@ -264,7 +264,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(3).Style.FontBold = True
 
         subjtable3.Cells(4, 0).Text = "8. AMOUNT PAID FOR OTHER UNEMPLOYMENT COMPENSATION STATE(S)"
-        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(5, 0).Text = "9. TOTAL OF " & strState & " OTHER UNEMPLOYMENT COMPENSATION STATE(S) BALANCE DUE:"
         ' The balance due is liability minus payments, so it is negative when more was paid than

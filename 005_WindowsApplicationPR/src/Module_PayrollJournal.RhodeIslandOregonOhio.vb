@@ -42,7 +42,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(4, 0).Text = "4. Less amount of returns, refunds, or credits"
         ' Hashtable keys are compared with Equals, so the credit must be stored under an Integer
         ' 3. A Long or String key of 3 will not match.
-        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
 
         subjtable3.Cells(5, 0).Text = "5. Net State Withholding payment (line 3 - Line 4)"
         subjtable3.Cells(5, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(3, 2).Text) - Double.Parse(subjtable3.Cells(4, 2).Text), 2).ToString
@@ -65,7 +65,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(10, 0).Text = "4. Less amount of returns, refunds, or credits"
         ' Credits for this section are stored under the Integer key 4, separate from the
         ' withholding credits under key 3.
-        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(11, 0).Text = "5. Net payment due (Line 3 - Line 4)"
         subjtable3.Cells(11, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(9, 2).Text) - Double.Parse(subjtable3.Cells(10, 2).Text), 2).ToString
@@ -114,7 +114,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(5, 2).Text = FormatNumber(CDbl(dblStateWithholdingAmount + dblStateOtherAmount) + Double.Parse(subjtable3.Cells(2, 2).Text) + CDbl(dblSTT_Amount), 2).ToString
 
         subjtable3.Cells(6, 0).Text = "6. Any returns, refunds or credits"
-        subjtable3.Cells(6, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(6, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
 
         subjtable3.Cells(7, 0).Text = "7. Net State Withholding payment (line 5 - Line 6)"
         subjtable3.Cells(7, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(5, 2).Text) - Double.Parse(subjtable3.Cells(6, 2).Text), 2).ToString
@@ -133,7 +133,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(11).Style.FontBold = True
 
         subjtable3.Cells(12, 0).Text = "4. Any returns, refunds or credits"
-        subjtable3.Cells(12, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(12, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(13, 0).Text = "5. Net payment due (line 3 - Line 4)"
         subjtable3.Cells(13, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(11, 2).Text) - Double.Parse(subjtable3.Cells(12, 2).Text), 2).ToString
@@ -172,7 +172,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(3, 2).Text = FormatNumber(dblStateWithholdingAmount + dblStateOtherAmount, 2).ToString
 
         subjtable3.Cells(4, 0).Text = "4. Less any Returns, Refunds, or Credits"
-        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
 
         subjtable3.Cells(5, 0).Text = "5. Net State Withholding (Line 3 - Line 4)"
         subjtable3.Cells(5, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(3, 2).Text) - Double.Parse(subjtable3.Cells(4, 2).Text), 2).ToString
@@ -188,7 +188,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(8).Style.FontBold = True
 
         subjtable3.Cells(9, 0).Text = "3. Less any refunds and credits"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(10, 0).Text = "4. Net State UI contribution payment due (Line 2 - line 3)"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString

@@ -20,7 +20,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(3, 0).Text = "Temporary Disability Insurance:"
         ' The deposit table is looked up with boxed Integer keys 3 and 4. A key stored as another
         ' numeric type or as a string does not match.
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(4, 0).Text = "    Wages Subject to Unemployment Compensation Basic Contribution:"
         ' This reads back the formatted text of rows 2 and 3, not the inputs. Those cells must be
         ' written first, and the result uses their two-decimal rounded figures.
@@ -52,7 +52,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(9, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(6, 2).Text) + Double.Parse(subjtable3.Cells(7, 2).Text) + Double.Parse(subjtable3.Cells(8, 2).Text), 2).ToString
         subjtable3.Rows(9).Style.FontBold = True
         subjtable3.Cells(10, 0).Text = "Employment and Training Tax:"
-        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(11, 0).Text = "    Wages Subject to Unemployment Compensation Training Contribution:"
         ' Rows 9 and 10 must already be filled, because their text is parsed here.
         subjtable3.Cells(11, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(9, 2).Text) - Double.Parse(subjtable3.Cells(10, 2).Text), 2).ToString
@@ -79,7 +79,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(2).Style.FontBold = True
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
         subjtable3.Cells(3, 0).Text = "Temporary Disability Insurance:"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(4, 0).Text = "    Wages Subject to Unemployment Compensation:"
         ' Subtracts row 3 from the row 1 amount, both parsed back from their formatted text.
         subjtable3.Cells(4, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(1, 2).Text) - Double.Parse(subjtable3.Cells(3, 2).Text), 2).ToString
@@ -94,7 +94,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(8, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(6, 2).Text) + Double.Parse(subjtable3.Cells(7, 2).Text), 2).ToString
         subjtable3.Rows(8).Style.FontBold = True
         subjtable3.Cells(9, 0).Text = "Employment and Training Tax:"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(10, 0).Text = "    Wages Subject to Unemployment Compensation Employment and Training Contribution:"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString
         subjtable3.Rows(10).Style.FontBold = True
@@ -122,7 +122,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(2).Style.FontBold = True
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
         subjtable3.Cells(3, 0).Text = "Temporary Disability Insurance:"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(4, 0).Text = "    Wages Subject to Unemployment Compensation:"
         ' Subtracts row 3 from the row 1 amount, both parsed back from their formatted text.
         subjtable3.Cells(4, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(1, 2).Text) - Double.Parse(subjtable3.Cells(3, 2).Text), 2).ToString
@@ -136,7 +136,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(8, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(6, 2).Text) + Double.Parse(subjtable3.Cells(7, 2).Text), 2).ToString
         subjtable3.Rows(8).Style.FontBold = True
         subjtable3.Cells(9, 0).Text = "Employment and Training Tax:"
-        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(9, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(10, 0).Text = "    Wages Subject to Unemployment Compensation Employment and Training Contribution:"
         subjtable3.Cells(10, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(8, 2).Text) - Double.Parse(subjtable3.Cells(9, 2).Text), 2).ToString
         subjtable3.Rows(10).Style.FontBold = True
@@ -166,7 +166,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(2, 2).Text = subjtable3.Cells(1, 2).Text
         subjtable3.Rows(2).Style.FontBold = True
         subjtable3.Cells(3, 0).Text = "Employment and Training Tax:"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(4, 0).Text = "Total Taxable Wages Subject to " & strState & " Tax:"
         ' Subtracts the row 3 training tax from the row 1 contribution text, so row 3 must be
         ' written first.

@@ -46,7 +46,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(l, 0).Text = "         Less current payments"
         ' Key 3 holds the deposits set against withholding. Hashtable keys match by Equals, so the
         ' caller must store it under an Integer 3, not a Long or a string.
-        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         l = l + 1
 
         'balance forward:
@@ -75,7 +75,7 @@ Partial Module Module_PayrollJournal
         'current payments:
         subjtable3.Cells(l, 0).Text = "         Less current payments"
         ' Key 4 holds the deposits set against unemployment tax.
-        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         l = l + 1
 
         'balance forward:
@@ -132,7 +132,7 @@ Partial Module Module_PayrollJournal
 
         'current payments:
         subjtable3.Cells(l, 0).Text = "         Less current payments"
-        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         l = l + 1
 
         'balance forward:
@@ -164,7 +164,7 @@ Partial Module Module_PayrollJournal
 
         'current payments:
         subjtable3.Cells(l, 0).Text = "         Less current payments"
-        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         l = l + 1
 
         'balance forward:
@@ -225,7 +225,7 @@ Partial Module Module_PayrollJournal
 
         'current payments:
         subjtable3.Cells(l, 0).Text = "         Less current payments"
-        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         l = l + 1
 
         'Total State Withholding
@@ -274,7 +274,7 @@ Partial Module Module_PayrollJournal
 
         'current payments:
         subjtable3.Cells(l, 0).Text = "         Less current payments"
-        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         l = l + 1
 
         'balance forward:
@@ -300,7 +300,7 @@ Partial Module Module_PayrollJournal
 
         'current payments:
         subjtable3.Cells(l, 0).Text = "         Less current payments"
-        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(l, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         l = l + 1
 
         'balance forward:

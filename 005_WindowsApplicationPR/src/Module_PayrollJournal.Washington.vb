@@ -62,7 +62,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(9).Style.FontBold = True
 
         subjtable3.Cells(10, 0).Text = "Other Tax Adjustments (+/-)"
-        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts.Item(4), 2)
+        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts.Item(TaxAccountProperty.Unemployment_Compensation), 2)
 
         subjtable3.Cells(11, 0).Text = "Total Tax Deposit / (Payment)"
         subjtable3.Cells(11, 2).Text = FormatNumber((Double.Parse(subjtable3.Cells(9, 2).Text) - Double.Parse(subjtable3.Cells(10, 2).Text)), 2).ToString

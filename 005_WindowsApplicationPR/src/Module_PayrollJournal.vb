@@ -29,7 +29,7 @@ Partial Module Module_PayrollJournal
         ' 2.
         subjtable3.Cells(3, 2).Text = FormatNumber(Convert.ToDouble(dblStateWithholdingAmount) + Double.Parse(subjtable3.Cells(2, 2).Text), 2).ToString
         subjtable3.Cells(4, 0).Text = "CA SDI/UI Withholding Remitted"
-        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(5, 0).Text = "CA SDI/UI Withholding Due"
         subjtable3.Cells(5, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(3, 2).Text) - Double.Parse(subjtable3.Cells(4, 2).Text), 2).ToString
         subjtable3.Rows(5).Style.FontBold = True
@@ -54,7 +54,7 @@ Partial Module Module_PayrollJournal
             subjtable3.Cells(10, 0).Text = $"Company Contributions Paid"
             ' California adds slots 4 and 5 together as the contributions paid. The other two
             ' states read only slot 4.
-            subjtable3.Cells(10, 2).Text = FormatNumber((htTaxDepositAmounts(4) + htTaxDepositAmounts(5)), 2)
+            subjtable3.Cells(10, 2).Text = FormatNumber((htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation) + htTaxDepositAmounts(5)), 2)
             subjtable3.Cells(11, 0).Text = $"Company Contributions Due"
             ' Due is the total less the amount paid, and it turns negative when more was paid than
             ' owed.
@@ -66,7 +66,7 @@ Partial Module Module_PayrollJournal
         Else
 
             subjtable3.Cells(10, 0).Text = $"Company Contributions Paid"
-            subjtable3.Cells(10, 2).Text = FormatNumber((htTaxDepositAmounts(4) + htTaxDepositAmounts(5)), 2)
+            subjtable3.Cells(10, 2).Text = FormatNumber((htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation) + htTaxDepositAmounts(5)), 2)
             subjtable3.Cells(11, 0).Text = $"Company Contributions Due"
             subjtable3.Cells(11, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(9, 2).Text) - Double.Parse(subjtable3.Cells(10, 2).Text), 2).ToString
             subjtable3.Rows(11).Style.FontBold = True
@@ -106,7 +106,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Cells(3, 2).Text = FormatNumber(Convert.ToDouble(dblStateWithholdingAmount) + Double.Parse(subjtable3.Cells(2, 2).Text), 2).ToString
 
         subjtable3.Cells(4, 0).Text = "Hawaii Withholding Remitted"
-        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(4, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(5, 0).Text = "Hawaii Withholding Due"
         ' Withholding due is the quarterly total less the amount in slot 3.
         subjtable3.Cells(5, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(3, 2).Text) - Double.Parse(subjtable3.Cells(4, 2).Text), 2).ToString
@@ -123,7 +123,7 @@ Partial Module Module_PayrollJournal
 
         subjtable3.Cells(10, 0).Text = $"Company Contributions Paid"
         ' Unlike California, slot 5 is left out here.
-        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(10, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(11, 0).Text = $"Company Contributions Due"
         subjtable3.Cells(11, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(9, 2).Text) - Double.Parse(subjtable3.Cells(10, 2).Text), 2).ToString
         subjtable3.Rows(11).Style.FontBold = True
@@ -157,7 +157,7 @@ Partial Module Module_PayrollJournal
         ' There is only one withholding component, so the total repeats the net amount on row 1.
         subjtable3.Cells(2, 2).Text = FormatNumber(dblStateWithholdingAmount, 2).ToString
         subjtable3.Cells(3, 0).Text = "NJ SWT Withholding Remitted"
-        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(3), 2)
+        subjtable3.Cells(3, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.State_Withholding), 2)
         subjtable3.Cells(4, 0).Text = "NJ SWT Withholding Due"
         ' Due is the total on row 2 less the amount in slot 3.
         subjtable3.Cells(4, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(2, 2).Text) - Double.Parse(subjtable3.Cells(3, 2).Text), 2).ToString
@@ -181,7 +181,7 @@ Partial Module Module_PayrollJournal
         subjtable3.Rows(10).Style.FontBold = True
 
         subjtable3.Cells(11, 0).Text = $"Company Contributions Paid"
-        subjtable3.Cells(11, 2).Text = FormatNumber(htTaxDepositAmounts(4), 2)
+        subjtable3.Cells(11, 2).Text = FormatNumber(htTaxDepositAmounts(TaxAccountProperty.Unemployment_Compensation), 2)
         subjtable3.Cells(12, 0).Text = $"Company Contributions Due"
         subjtable3.Cells(12, 2).Text = FormatNumber(Double.Parse(subjtable3.Cells(10, 2).Text) - Double.Parse(subjtable3.Cells(11, 2).Text), 2).ToString
         subjtable3.Rows(12).Style.FontBold = True
