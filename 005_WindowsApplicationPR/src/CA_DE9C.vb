@@ -1,5 +1,4 @@
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class CA_DE9C
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class CT_CT_941_20
 

@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports C1.Win.C1Ribbon
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.C1Pdf
 Imports WELSANOR
 

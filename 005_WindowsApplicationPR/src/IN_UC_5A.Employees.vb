@@ -1,5 +1,4 @@
 Imports WELSANOR
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class IN_UC_5A
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -1,6 +1,5 @@
 Imports VB = Microsoft.VisualBasic
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.Win.C1Input
 
 Module Module_CA

@@ -1,5 +1,4 @@
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Linq
 Imports System.Math
 Imports System.Data.Linq.SqlClient

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Calculation
     Friend Function GetLocalSubjestWagesInformationForEmployee(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal EmpID As Long) As Single

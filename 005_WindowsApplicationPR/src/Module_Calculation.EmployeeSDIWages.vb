@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.Linq.SqlClient
 Imports System.Data.SqlClient
 Imports WindowsApplication_PR.Utility

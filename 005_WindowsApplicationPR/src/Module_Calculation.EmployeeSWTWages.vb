@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports C1.C1Excel
 Imports C1.C1Report
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Calculation
 

@@ -9,7 +9,6 @@ Imports C1.Win.C1FlexGrid
 Imports System.Data.Linq.SqlClient
 Imports System.Linq
 Imports System.Data.Linq
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_Calculation
 #Region "FindAmountExceptTaxInfo"
 

@@ -1,7 +1,6 @@
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 Imports Color = System.Drawing.Color
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Calculation
     Friend Function GetStateDeductionAmountExept1099(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal strState As String, ByVal DeductionId As PR_DeductionDefault) As Decimal

@@ -1,5 +1,4 @@
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Calculation
     ''' <summary>

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.SqlServerCe
 
 Partial Module Module_Calculation

@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports System.Math
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Calculation
 

@@ -7,7 +7,6 @@ Imports C1.Win.C1Input
 Imports C1.Win.C1List
 Imports C1.C1Pdf
 Imports System.Drawing.Color
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 ''' <summary>
 ''' Per-check tax calculations, duplicate checks and grid lookup setup for paycheck entry. Every tax

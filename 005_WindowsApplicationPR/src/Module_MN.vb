@@ -1,6 +1,5 @@
 Imports C1.Win.C1FlexGrid
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Module Module_MN
     ''' <summary>

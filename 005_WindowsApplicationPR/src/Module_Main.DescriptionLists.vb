@@ -10,7 +10,6 @@ Imports System.Security.AccessControl
 Imports System.Data.SqlClient
 Imports C1.Win.C1BarCode
 Imports AxAcroPDFLib
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Main
 

@@ -9,7 +9,6 @@ Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Command
 Imports C1.C1Report
 
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Main
 

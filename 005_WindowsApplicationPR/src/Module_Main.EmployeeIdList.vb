@@ -11,7 +11,6 @@ Imports System.Data.Linq
 Imports System.Drawing
 Imports C1.Win.C1Input
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 #End Region
 
 Partial Module Module_Main

@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports WindowsApplication_PR.GlobalVariables
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 

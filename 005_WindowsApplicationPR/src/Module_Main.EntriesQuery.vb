@@ -4,7 +4,6 @@ Imports C1.C1Report
 Imports C1.Win
 Imports C1.Win.C1BarCode
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Reflection
 Imports System.Data.Linq.SqlClient
 

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.Common
 Imports System.Data.SqlServerCe
 Imports System.Reflection

@@ -1,6 +1,5 @@
 Imports C1.Win.C1Command
 Imports C1.Win.C1Ribbon
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
 Imports System.Data.Common

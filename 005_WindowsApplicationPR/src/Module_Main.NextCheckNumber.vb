@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
 
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.Linq
 Imports System.Linq
 Imports C1.C1Report

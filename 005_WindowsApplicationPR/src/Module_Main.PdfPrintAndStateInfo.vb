@@ -10,7 +10,6 @@ Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Command
 Imports System.Security.Cryptography
 Imports System.Reflection
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 
 Partial Module Module_Main

@@ -3,7 +3,6 @@ Imports ExtensionMethodsLibrary
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 Imports System.Math
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Main
     ''' <summary>

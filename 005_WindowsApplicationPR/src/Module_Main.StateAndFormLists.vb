@@ -1,5 +1,4 @@
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_Main
     ' The forms whose print position can be adjusted, by the names their printing reads.
     Friend listPR_Adjust As Object = New List(Of String)({"W2", "W-2", "25_W2", "Print_Form_W2_Blank", "W2c", "PR_W3c_23", "1096", "1096_2023"})

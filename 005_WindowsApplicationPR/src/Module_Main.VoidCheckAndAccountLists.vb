@@ -3,7 +3,6 @@ Imports System.Reflection
 Imports C1.Win.C1Input
 Imports C1.Win.C1FlexGrid
 Imports dorvolio = WELSANOR.WELSANOR
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Main
     'Void Check

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Module Module_NY
     Public Sub GetNY_IDForFML(ByRef idFML As Long)

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports WELSANOR
 Imports System.Data.Linq
 Partial Module Module_OR

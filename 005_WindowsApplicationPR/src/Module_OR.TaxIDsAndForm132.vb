@@ -15,7 +15,6 @@ Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq.Mapping
 Imports System.Linq
 Imports System.Runtime.Serialization.Formatters.Binary
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_OR
     Friend Function RetrieveStatewideTransitTaxID() As Long
         Dim iTaxID As Long = 0

@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports System.Data.SqlServerCe
 Imports System.Data.Linq.SqlClient
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_OR
     ''' <summary>

@@ -1,6 +1,5 @@
 Option Explicit On
 
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_PostToGL
 

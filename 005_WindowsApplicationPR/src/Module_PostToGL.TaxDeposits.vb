@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.Win.C1FlexGrid
 
 Partial Module Module_PostToGL

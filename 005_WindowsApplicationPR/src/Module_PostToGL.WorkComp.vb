@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports System.Data.SqlClient
 Imports System.Data.Linq.SqlClient
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Runtime.CompilerServices
 
 Partial Module Module_PostToGL

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.C1Report
 Imports System.Data.SqlServerCe
 Partial Module Module_PrintChecks

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_PrintChecks
     Private Function NewGetDeductionInformation(ByRef lstData As List(Of Module_PayrollStructures.CheckDedInformationStruct), table_PR_Distinct_DeductionInformation As DataTable, table_PR_DeductionInformation As DataTable, table_PR_Descriptions As DataTable, _

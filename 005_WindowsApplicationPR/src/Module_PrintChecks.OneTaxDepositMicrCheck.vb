@@ -3,7 +3,6 @@
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 #End Region
 

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports WELSANOR
 Imports C1.C1Pdf
 Imports C1.C1Report

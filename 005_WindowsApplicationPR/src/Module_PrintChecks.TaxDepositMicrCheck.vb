@@ -5,7 +5,6 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_PrintChecks
 

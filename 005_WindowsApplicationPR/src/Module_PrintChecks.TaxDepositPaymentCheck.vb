@@ -2,7 +2,6 @@ Imports System.Drawing.Printing
 Imports C1.C1Pdf
 Imports C1.C1Report
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_PrintChecks
 

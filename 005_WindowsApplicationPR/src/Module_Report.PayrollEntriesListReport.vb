@@ -3,7 +3,6 @@ Imports System.IO
 Imports System.Xml
 Imports System.Data.Linq
 Imports System.Runtime.InteropServices
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports VB = Microsoft.VisualBasic
 
 Partial Module Module_Report

@@ -1,6 +1,5 @@
 Imports System.Data.Linq.SqlClient
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Report
 

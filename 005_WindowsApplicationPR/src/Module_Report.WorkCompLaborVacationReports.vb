@@ -3,7 +3,6 @@ Imports C1.Win.C1FlexGrid
 Imports C1.C1Report
 Imports System.Drawing.Imaging
 Imports AxAcroPDFLib
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Report
 

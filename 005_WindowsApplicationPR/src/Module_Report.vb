@@ -9,7 +9,6 @@ Imports C1.Win.C1Command
 Imports System.Windows.Forms
 Imports System.Runtime.InteropServices
 Imports System.Security.Permissions
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Linq
 
 Partial Module Module_Report

@@ -9,7 +9,6 @@ Imports System.Xml.XmlNode
 Imports System.Xml.XmlDocument
 Imports System.Xml.XmlElement
 
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Linq
 
 Module Module_RetrieveInfomation

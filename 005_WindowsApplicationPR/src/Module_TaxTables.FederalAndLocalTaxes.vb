@@ -6,7 +6,6 @@ Imports System.Data.Odbc
 Imports C1.C1Pdf
 Imports System.IO
 Imports System.Xml
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_TaxTables
     Friend Function GetFederalTaxRate(ByVal xml_doc As XmlDocument, ByVal nsm As XmlNamespaceManager, ByVal strPayPeriod As String, ByVal strMaritalStatus As String, ByVal dblWages As Decimal) As Decimal

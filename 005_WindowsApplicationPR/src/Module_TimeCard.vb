@@ -1,5 +1,4 @@
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_PR.WindowsApplication_PR
 Module Module_TimeCard
 
 #Region "Time Card information"

@@ -3,7 +3,6 @@ Imports C1.C1Report
 Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
 Imports System.Text
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.Linq.SqlClient
 Imports System.Math
 

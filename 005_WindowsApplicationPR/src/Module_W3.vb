@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Module Module_W3
 

@@ -1,5 +1,4 @@
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports WELSANOR
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1FlexGrid.Util

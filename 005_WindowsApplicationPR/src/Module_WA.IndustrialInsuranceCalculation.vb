@@ -4,7 +4,6 @@ Imports System.IO
 Imports System.Security.Cryptography
 Imports ErikEJ.SqlCe
 Imports System.Drawing.Imaging
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_WA
     Friend Function CalculateWashigtonEmployeeIndustrialInsurance(ByVal strYear As String, ByVal dblHours As Decimal, ByVal strRiskClassCode As String) As Decimal

@@ -5,7 +5,6 @@ Imports System.Reflection
 Imports System.Runtime.InteropServices
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Input
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_WA
 

@@ -1,6 +1,5 @@
 Imports System.Data.SqlServerCe
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class OH_SchoolDistrictTaxReport
 

@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Imports C1.C1Preview
 Imports C1.Win.C1Command
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.Win.C1FlexGrid
 
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.Win.C1FlexGrid
 Imports C1.C1Pdf
 Imports C1.Win.C1Input

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 ''' <summary>
 ''' Shows the company's filer details for g_Year and prints the summary transmittal, either as an

@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Class PR_1099_NEC_21
 

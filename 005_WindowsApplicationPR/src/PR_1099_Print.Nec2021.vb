@@ -5,7 +5,6 @@ Imports System.Linq
 Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Ribbon
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_1099_Print
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -1,7 +1,6 @@
 Imports C1.Win.C1FlexGrid
 Imports C1.C1Pdf
 Imports System.Drawing.Printing
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_1099_Print
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -2,7 +2,6 @@ Imports System.Data.Linq.SqlClient
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports WELSANOR
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_1099_Print
     Inherits C1.Win.C1Ribbon.C1RibbonForm

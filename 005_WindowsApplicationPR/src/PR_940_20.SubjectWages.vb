@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
 Imports C1.C1Pdf

@@ -1,7 +1,6 @@
 Imports System.Data.SqlServerCe
 Imports System.Linq
 Imports WindowsApplication_PR.MyCompiledQuery
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data
 Imports C1.Win.C1FlexGrid
 Imports System.Data.Linq.SqlClient

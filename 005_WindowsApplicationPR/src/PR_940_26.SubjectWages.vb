@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_940_26
     Inherits C1.Win.C1Ribbon.C1RibbonForm

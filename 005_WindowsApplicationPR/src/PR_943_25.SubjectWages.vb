@@ -1,5 +1,4 @@
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_943_25
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -2,7 +2,6 @@ Imports C1.Win.C1Ribbon
 Imports System.Windows.Forms
 Imports System.Drawing
 Imports System.Data
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_ATFEntriesNew
 

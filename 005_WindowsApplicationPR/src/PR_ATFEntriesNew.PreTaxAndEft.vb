@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_ATFEntriesNew
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -1,6 +1,5 @@
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Command
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_ATFEntriesNew
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -1,7 +1,6 @@
 Imports System.Windows.Forms
 Imports System.String
 Imports System.Linq.Expressions
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Xml
 Imports System.Xml.XPath
 Imports System.Xml.Linq

@@ -1,6 +1,5 @@
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Input
-Imports WindowsApplication_PR.WindowsApplication_PR
 Class PR_AddNewTaxDepositPayee
 
 #Region "Class Member Declarations"

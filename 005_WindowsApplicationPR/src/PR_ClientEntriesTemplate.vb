@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.IO
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports system.Threading.Thread

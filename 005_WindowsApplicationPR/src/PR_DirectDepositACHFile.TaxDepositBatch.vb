@@ -1,7 +1,6 @@
 Imports C1.Win.C1Command
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Ribbon
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 
 Partial Friend Class PR_DirectDepositACHFile

@@ -5,7 +5,6 @@ Imports C1.Win.C1FlexGrid
 Imports System.Data.SqlClient
 Imports C1.Win.C1Input
 Imports System.Linq
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 
 Friend Class PR_DirectDepositCompanyInfo

@@ -8,7 +8,6 @@ Imports System.Data.SqlServerCe
 Imports ErikEJ.SqlCe
 Imports System.Data.Linq
 Imports System.Data.Linq.SqlClient
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Class PR_DirectDepositPrenote
 

@@ -2,7 +2,6 @@ Imports C1.Win.C1FlexGrid
 Imports System.Data.Linq.SqlClient
 Imports System.Linq
 Imports Microsoft.VisualBasic.FileIO
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Class PR_EditCheck
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.Linq.SqlClient
 Imports C1.Win.C1FlexGrid
 

@@ -1,7 +1,6 @@
 Imports C1.Win.C1FlexGrid
 Imports C1.C1Pdf
 Imports C1.Win.C1Input
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports StringResources.StringDecoder
 Partial Class PR_Employee
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 Imports WELSANOR
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_Employee
    Inherits C1.Win.C1Ribbon.C1RibbonForm

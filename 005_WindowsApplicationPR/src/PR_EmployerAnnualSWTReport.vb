@@ -1,7 +1,6 @@
 Option Explicit On
 Imports System.Math
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Class PR_EmployerAnnualSWTReport
     Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click
         Me.Close()

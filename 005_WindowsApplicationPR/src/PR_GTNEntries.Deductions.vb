@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports System.Math
 Imports System.Linq
 
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.Win.C1FlexGrid
 
 Partial Friend Class PR_GTNEntries

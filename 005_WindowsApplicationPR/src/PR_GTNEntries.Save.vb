@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_GTNEntries
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -1,7 +1,6 @@
 Imports C1.Win.C1Input
 Imports WELSANOR.PRData
 Imports WELSANOR
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Imports C1.Win.C1FlexGrid
 Imports System.Data.SqlClient

@@ -3,7 +3,6 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports System.Windows.Forms
 Imports C1.Win.C1Report
 Imports System.Runtime.InteropServices
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Friend Class PR_LocalRatesLimitsSetup
     Inherits C1.Win.C1Ribbon.C1RibbonForm
     Dim m_intLine As Integer = 0

@@ -1,5 +1,4 @@
 Imports WindowsApplication_PR.Module_TimeCard
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_NTGEntries
     Inherits C1.Win.C1Ribbon.C1RibbonForm

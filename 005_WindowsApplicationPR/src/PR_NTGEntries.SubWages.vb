@@ -1,5 +1,4 @@
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Friend Class PR_NTGEntries
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 #Region " Windows Form Designer Variables "

@@ -1,5 +1,4 @@
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Friend Class PR_PostToGL
     Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click

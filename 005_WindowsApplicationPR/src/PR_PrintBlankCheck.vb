@@ -1,6 +1,5 @@
 Option Explicit On
 Imports C1.Win.C1Input
-Imports WindowsApplication_PR.WindowsApplication_PR
 Friend Class PR_PrintBlankCheck
     Public m_MyForm As AME_Form
     ''' <summary>

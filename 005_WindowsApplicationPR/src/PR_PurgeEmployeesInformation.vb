@@ -1,5 +1,4 @@
 Imports C1.Win.C1Ribbon
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Friend Class PR_PurgeEmployeesInformation
 

@@ -12,7 +12,6 @@ Imports C1.C1Pdf
 Imports C1.C1Report
 Imports C1.Win.C1Preview
 Imports System.Math
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 ''' <summary>
 ''' Preview form: m_ReportIndex picks a layout, which is then filled, rendered and shown in ppv.

@@ -1,5 +1,4 @@
 Imports System.Data.Linq
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Friend Class PR_RiskClassSetup
     Dim m_intLine As Integer = 0

@@ -1,6 +1,5 @@
 Imports C1.Win.C1FlexGrid
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_TaxDeposit
     ''' <summary>

@@ -1,5 +1,4 @@
 Imports C1.Win.C1Ribbon
-Imports WindowsApplication_PR.WindowsApplication_PR
 Class PR_TimecardSettings
 
     Private Sub ActCancel_Click(sender As Object, e As EventArgs) Handles ActCancel.Click

@@ -2,7 +2,6 @@ Imports System.Windows.Forms
 Imports System.Data.SqlServerCe
 Imports System.Linq
 Imports System.Data.Linq.SqlClient
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 ''' <summary>
 ''' Dialog for adding or editing one pay type or one pre-tax deduction type. The caller sets

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 ''' <summary>
 ''' Lists balances only for employees with no termination date. RadioButton1 checked selects the

@@ -4,7 +4,6 @@ Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
 Imports System.Drawing.Drawing2D
 Imports System.Drawing
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Friend Class PR_W2GUReport
     Private m_Box_10_AmountOver As Single = 5000

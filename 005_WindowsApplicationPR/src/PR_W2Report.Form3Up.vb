@@ -1,5 +1,4 @@
 Imports WELSANOR
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Friend Class PR_W2Report
 Inherits C1.Win.C1Ribbon.C1RibbonForm
     'Code for printing Form W-2 3-up

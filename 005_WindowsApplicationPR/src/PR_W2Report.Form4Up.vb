@@ -3,7 +3,6 @@ Imports C1.Util.Win
 Imports C1.C1Excel
 Imports C1.C1Pdf
 Imports System.Data.SqlClient
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_W2Report
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -11,7 +11,6 @@ Imports C1.Win.C1List
 
 Imports C1.C1Pdf
 Imports System.Data.Linq
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Security.Cryptography
 Imports WELSANOR
 

@@ -2,7 +2,6 @@ Imports System.Drawing.Drawing2D
 Imports C1.C1Pdf
 Imports System.Data.SqlServerCe
 Imports C1.Win.C1BarCode
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_W2Report
     Inherits C1.Win.C1Ribbon.C1RibbonForm

@@ -1,6 +1,5 @@
 Imports System.Data.Linq.SqlClient
 Imports System.Linq.Expressions
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.C1Pdf
 Partial Friend Class PR_W2Report
     Inherits C1.Win.C1Ribbon.C1RibbonForm

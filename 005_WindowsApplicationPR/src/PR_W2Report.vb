@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
 Imports System.Data.Linq
 Imports System.Windows.Forms.SystemInformation
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_W2Report
     Inherits C1.Win.C1Ribbon.C1RibbonForm

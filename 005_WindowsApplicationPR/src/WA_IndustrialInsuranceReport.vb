@@ -1,6 +1,5 @@
 Option Explicit On
 Imports System.Drawing.Drawing2D
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class WA_IndustrialInsuranceReport
     Private Sub WA_IndustrialInsuranceReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
