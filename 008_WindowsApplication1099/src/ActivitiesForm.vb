@@ -1,6 +1,5 @@
 Imports System.Data.Linq
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Class ActivitiesForm
 

@@ -2,7 +2,6 @@ Option Explicit On
 
 Imports C1.C1Pdf
 Imports C1.Win.C1Input
-Imports WindowsApplication_1099.WindowsApplication_1099
 Partial Friend Class Form_1096_20
     Inherits C1.Win.C1Ribbon.C1RibbonForm
     ''' <summary>

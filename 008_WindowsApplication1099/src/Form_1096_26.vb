@@ -2,7 +2,6 @@ Imports System.IO
 Imports C1.Win.C1Input
 Imports C1.Win.C1Ribbon
 Imports C1.C1Pdf
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports WindowsApplication_1099.Utility
 
 ''' <summary>

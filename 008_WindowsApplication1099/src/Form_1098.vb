@@ -1,5 +1,4 @@
 Imports System.Linq
-Imports WindowsApplication_1099.WindowsApplication_1099
 ''' <summary>
 ''' Dialog that shows filer and payee details and saves one Main_1099 record. g_blnAddNewInformation
 ''' decides whether OK inserts or updates.

@@ -1,5 +1,4 @@
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Friend Class Form_1098_E_26
 

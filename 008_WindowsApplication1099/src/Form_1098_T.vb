@@ -5,7 +5,6 @@ Imports System.Xml.Serialization
 Imports C1.C1Report
 Imports System.Drawing.Printing
 Imports System.Data.SqlClient
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 
 Friend Class Form_1098_T

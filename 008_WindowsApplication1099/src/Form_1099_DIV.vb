@@ -8,7 +8,6 @@ Imports WELSANOR
 Imports System.Linq
 Imports System.Data.Linq
 Imports System.Collections
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 ''' <summary>
 ''' Entry screen for one dividend return row in Main_1099. Payer and recipient details are

@@ -1,6 +1,5 @@
 Imports C1.Win.C1Ribbon
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Friend Class Form_1099_INT
     Inherits C1RibbonForm

@@ -1,4 +1,3 @@
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Class Form_1099_K
     Private Sub AddNewInfo()

@@ -1,4 +1,3 @@
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 ''' <summary>
 ''' This dialog edits one 1099-K row in Main_1099. Filer and vendor details are shown read-only, and

@@ -1,4 +1,3 @@
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 ''' <summary>
 ''' Form for one 1099-MISC entry. The vendor, year, form type and entry Id come from shared globals.

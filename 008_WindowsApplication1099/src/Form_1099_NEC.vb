@@ -1,4 +1,3 @@
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Friend Class Form_1099_NEC
 

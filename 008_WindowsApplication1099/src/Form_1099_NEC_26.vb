@@ -1,7 +1,6 @@
 Imports C1.Win.C1FlexGrid
 Imports WELSANOR
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_1099.WindowsApplication_1099
 Partial Class Form_1099_NEC_26
 
 

@@ -1,5 +1,4 @@
 Imports C1.Win.C1Ribbon
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Class Form_1099_OID
     Private Sub AddNewInfo()

@@ -1,5 +1,4 @@
 Imports System.Data.Linq
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Friend Class Form_1099_PATR
 

@@ -1,7 +1,6 @@
 Imports System.Data.Linq
 Imports System.Data.Linq.SqlClient
 Imports System.Linq
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Friend Class Form_1099_Q_25
 

@@ -1,6 +1,5 @@
 Imports System.Drawing.Printing
 Imports System.Linq.Expressions
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Friend Class Form_1099_R
     Inherits C1.Win.C1Ribbon.C1RibbonForm

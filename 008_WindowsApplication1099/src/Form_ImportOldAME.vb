@@ -4,7 +4,6 @@ Imports System.IO
 Imports WELSANOR
 Imports System.Data.Linq
 Imports System.Data.Linq.SqlClient
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Public Class Form_ImportOldAME
     ''' <summary>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports WindowsApplication_1099.WindowsApplication_1099
 Friend Class Form_Print1099
     Private fontYear As New System.Drawing.Font("Arial", 22)
     Private ht_company As New Hashtable

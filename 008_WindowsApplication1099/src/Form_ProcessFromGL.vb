@@ -2,7 +2,6 @@ Imports C1.Win.C1FlexGrid
 Imports System.Windows.Forms.Form
 Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Friend Class Form_ProcessFromGL
 

@@ -4,7 +4,6 @@ Imports System.Math
 Imports System.Data.SqlServerCe
 Imports System.Windows.Forms.DialogResult
 Imports WindowsApplication_1099.Utility
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports WELSANOR
 
 Friend Class Form_ProcessFromPR

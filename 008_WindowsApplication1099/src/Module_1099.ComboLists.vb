@@ -10,7 +10,6 @@ Imports System.Data.SqlTypes
 Imports System.Data.SqlServerCe
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Module Module_1099
 #Disable Warning IDE1006 ' Naming Styles

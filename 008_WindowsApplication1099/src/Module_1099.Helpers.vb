@@ -10,7 +10,6 @@ Imports C1.Win.C1Input
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 Imports System.Reflection
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Module Module_1099
 

@@ -1,4 +1,3 @@
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Module Module_1099
 

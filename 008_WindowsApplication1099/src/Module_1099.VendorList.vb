@@ -1,4 +1,3 @@
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports System.Data.Linq.SqlClient
 Imports System.Windows.Forms
 Imports C1.Win.C1FlexGrid

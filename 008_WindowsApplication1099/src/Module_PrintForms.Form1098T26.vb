@@ -3,7 +3,6 @@ Imports C1.Win.C1FlexGrid
 Imports C1.C1Pdf
 
 Imports System.Data.SqlServerCe
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports WELSANOR
 
 

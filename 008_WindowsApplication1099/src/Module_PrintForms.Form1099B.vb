@@ -1,6 +1,5 @@
 Imports System.Drawing.Printing
 Imports C1.C1Pdf
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports C1.C1Excel
 Imports C1.Win.C1FlexGrid
 Partial Module Module_PrintForms

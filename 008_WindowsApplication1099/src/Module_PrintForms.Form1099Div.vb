@@ -1,6 +1,5 @@
 Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 
 Partial Module Module_PrintForms

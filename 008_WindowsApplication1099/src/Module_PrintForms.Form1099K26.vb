@@ -7,7 +7,6 @@ Imports AxAcroPDFLib
 Imports C1.Win.C1Command
 Imports C1.Win.C1Ribbon
 Imports C1.Win.C1Input
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Module Module_PrintForms
 

@@ -1,4 +1,3 @@
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports C1.Win.C1FlexGrid
 Imports C1.C1Pdf
 

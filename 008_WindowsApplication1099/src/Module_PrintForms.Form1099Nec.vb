@@ -2,7 +2,6 @@ Imports System.Data.SqlServerCe
 Imports System.Data
 Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_1099.WindowsApplication_1099
 Partial Module Module_PrintForms
 
     ''' <summary>

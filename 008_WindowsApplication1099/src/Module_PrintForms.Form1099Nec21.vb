@@ -1,6 +1,5 @@
 Imports C1.C1Pdf
 Imports eus4fsUra60Dryv9b2.eSTtrkpk2xnMmkLUTv
-Imports WindowsApplication_1099.WindowsApplication_1099
 Partial Module Module_PrintForms
 
     ''' <summary>

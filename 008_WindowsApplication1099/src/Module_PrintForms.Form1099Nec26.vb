@@ -14,7 +14,6 @@ Imports C1.C1Excel.Pdf
 Imports C1.Util.Win
 Imports C1.Win.C1Input
 Imports C1.Win.C1Command
-Imports WindowsApplication_1099.WindowsApplication_1099
 Partial Module Module_PrintForms
 
     ''' <summary>

@@ -8,7 +8,6 @@ Imports System.Drawing.Printing.PaperSize
 Imports C1.C1Pdf
 Imports C1.Win.C1Ribbon
 Imports System.Drawing.Text
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports WELSANOR
 
 Partial Module Module_PrintForms

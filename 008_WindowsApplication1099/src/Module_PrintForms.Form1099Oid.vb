@@ -6,7 +6,6 @@ Imports System.Text
 Imports WELSANOR
 Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Module Module_PrintForms
 #Region "Printing"

@@ -5,7 +5,6 @@ Imports System.Drawing.Drawing2D
 
 Imports System.Drawing.Printing
 Imports Microsoft.VisualBasic.FileIO
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Module Module_PrintForms
 

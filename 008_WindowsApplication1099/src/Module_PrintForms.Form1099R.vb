@@ -3,7 +3,6 @@ Imports C1.Win.C1Command
 Imports C1.C1Pdf
 Imports System.Drawing
 Imports System.Data.Linq.SqlClient
-Imports WindowsApplication_1099.WindowsApplication_1099
 
 Partial Module Module_PrintForms
 

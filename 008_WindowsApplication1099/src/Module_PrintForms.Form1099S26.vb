@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports C1.C1Pdf
 Imports C1.Win.C1FlexGrid
 Imports Microsoft.VisualBasic.DateAndTime

@@ -7,7 +7,6 @@ Imports C1.C1Pdf
 Imports System.Reflection
 Imports System.Drawing.Printing
 Imports System.Data.SqlClient
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 
