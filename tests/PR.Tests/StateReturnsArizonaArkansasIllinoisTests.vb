@@ -4,7 +4,7 @@
 ''' later months, and Arizona's A1-QRT keeps the cents of a six-figure quarter.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue53ScreensATests
+Public Class StateReturnsArizonaArkansasIllinoisTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Arizona,Arkansas,Illinois")

@@ -2,7 +2,7 @@
 ''' State returns of issue #53 as the main window's state tab opens them: Kansas' KW-5 with its
 ''' start date cleared, Michigan's UIA 1028 with a rate of three decimals.
 ''' </summary>
-Public Class Issue53ScreensBTests
+Public Class StateReturnsKansasMichiganTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Kansas,Michigan")

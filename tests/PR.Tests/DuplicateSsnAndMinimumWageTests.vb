@@ -3,7 +3,7 @@
 ''' and a state's minimum wage that the entry screens compare the gross with.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue53ModuleMainTests
+Public Class DuplicateSsnAndMinimumWageTests
     Implements IDisposable
 
     Private ReadOnly co As New Company("PA,SC")

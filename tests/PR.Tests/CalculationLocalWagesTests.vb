@@ -3,7 +3,7 @@
 ''' own wages to see whether the month's limit is crossed.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue53CalculationDTests
+Public Class CalculationLocalWagesTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany()

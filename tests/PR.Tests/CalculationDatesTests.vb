@@ -3,7 +3,7 @@
 ''' day before the month, and the vacation and sick year of an employee hired on 29 February.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue53CalculationETests
+Public Class CalculationDatesTests
 
     <Fact>
     Public Sub MedicareOfACheck_OnADayFirstMachine_IsStillTaken()

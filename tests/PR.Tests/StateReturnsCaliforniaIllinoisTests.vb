@@ -3,7 +3,7 @@
 ''' plain input: Illinois' IL-941 scan line and California's DE 88 dates.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue53ScreensCTests
+Public Class StateReturnsCaliforniaIllinoisTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("California,Illinois,New York")

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The state modules' employee lists of issue 53: Illinois' UI-3/40 (IL_AddEmployeeSUIInfo).
 ''' </summary>
-Public Class Issue53ModulesTests
+Public Class IllinoisUI340Tests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Illinois")
