@@ -5,7 +5,7 @@
 ''' journal's Job Development Assessment is its rate in percent of the wages.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue55ReportsTests
+Public Class W2AndWorkerCompensationReportsTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Oregon")

@@ -3,7 +3,7 @@
 ''' employee detail (OR-132) after an employee whose special type is set.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue55ModulesCTests
+Public Class Print1099ListAndOregon132Tests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Oregon")

@@ -3,7 +3,7 @@
 ''' employees, New York's NYS-45 (Box 41 after the wording of Box 40, and the subtotals of its
 ''' last continuation page) and New Jersey's WR-30 with an end date before the start date.
 ''' </summary>
-Public Class Issue55ScreensATests
+Public Class StateReturnsNebraskaNewJerseyNewYorkTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Nebraska,New Jersey,New York")

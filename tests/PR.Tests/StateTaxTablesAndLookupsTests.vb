@@ -3,7 +3,7 @@
 ''' of a plain address line, and the code a new employee is offered.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue55TaxTablesTests
+Public Class StateTaxTablesAndLookupsTests
 
     Private Shared Function StateTax(ByVal xml As String, ByVal state As String, ByVal status As String, ByVal weeklyWages As Decimal, Optional ByVal addCode As String = "") As Decimal
         Dim doc As New Xml.XmlDocument()

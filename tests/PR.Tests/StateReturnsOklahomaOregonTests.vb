@@ -3,7 +3,7 @@
 ''' (period month, total of the typed lines) and Oregon's employee detail OR-132 (the file handed to
 ''' the viewer).
 ''' </summary>
-Public Class Issue55ScreensBTests
+Public Class StateReturnsOklahomaOregonTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Oklahoma,Oregon")
