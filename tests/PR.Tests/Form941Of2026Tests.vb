@@ -3,7 +3,7 @@
 ''' in the payroll header file, the information file for electronic filing, and a print whose form
 ''' image cannot be read.
 ''' </summary>
-Public Class Issue57941CTests
+Public Class Form941Of2026Tests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany

@@ -2,7 +2,7 @@
 ''' Issue #57: the farm workers' returns of 2021 to 2023 (PR_943_21, PR_943_22,
 ''' PR_943_23) as the federal tab opens them.
 ''' </summary>
-Public Class Issue57943ATests
+Public Class Form943Of2021To2023Tests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany

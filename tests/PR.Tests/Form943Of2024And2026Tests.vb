@@ -3,7 +3,7 @@
 ''' 2024 (PR_943_24) and 2026 (PR_943_25): the additional Medicare threshold of a head of household
 ''' and a pre-tax deduction added back to the social security and Medicare wages.
 ''' </summary>
-Public Class Issue57943BTests
+Public Class Form943Of2024And2026Tests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany

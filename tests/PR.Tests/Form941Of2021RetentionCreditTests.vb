@@ -2,7 +2,7 @@
 ''' The 941 of the first quarter of 2021 (PR_941_21) as the main window's federal tab opens it, for
 ''' issue #57: Worksheet 1's employee retention credit.
 ''' </summary>
-Public Class Issue57941ATests
+Public Class Form941Of2021RetentionCreditTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany

@@ -3,7 +3,7 @@
 ''' federal tab opens it: the quarters of Part 5 add up to the total tax of line 12, and a pre-tax
 ''' deduction gives its state the part of it under the wage base.
 ''' </summary>
-Public Class Issue57940BTests
+Public Class Form940Of2025And2026Tests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany
