@@ -2,7 +2,7 @@
 ''' The Washington 5208B of issue #59 as the main window's state tab opens it: the page subtotal of
 ''' the employees' quarter wages, amounts with cents included.
 ''' </summary>
-Public Class Issue59WaWiTests
+Public Class StateReturnWashington5208BTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Washington")

@@ -1,6 +1,6 @@
 ''' <summary>The employee screen of issue #59: its pay grid, its save and its direct deposit accounts.</summary>
 <Collection("PR")>
-Public Class Issue59EmployeeTests
+Public Class EmployeeScreenTests
     Implements IDisposable
 
     Private ReadOnly co As New Company

@@ -3,7 +3,7 @@
 ''' prenote files, and the federal and state tax accounts the direct deposit company screen saves.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue59DepositsTests
+Public Class TaxDepositAndDirectDepositFilesTests
     Implements IDisposable
 
     Private ReadOnly co As New Company("PA,CA")

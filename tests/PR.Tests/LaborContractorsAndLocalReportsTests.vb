@@ -3,7 +3,7 @@
 ''' the local report leaves out localities withheld only on voided checks.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue59ReportsTests
+Public Class LaborContractorsAndLocalReportsTests
     Implements IDisposable
 
     Private ReadOnly co As New Company("PA,CA")

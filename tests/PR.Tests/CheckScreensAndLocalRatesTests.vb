@@ -3,7 +3,7 @@
 ''' as hours:minutes on a changed check, the locality rates of a state, and un-posting from the G/L.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue59ChecksAndSetupsTests
+Public Class CheckScreensAndLocalRatesTests
     Implements IDisposable
 
     Private ReadOnly co As New Company("PA,CA")

@@ -2,7 +2,7 @@
 ''' The W-2 and W-3 forms of issue #59: a total of the W-3c left off the print and the employer's
 ''' address line of the Guam W-2.
 ''' </summary>
-Public Class Issue59W2Tests
+Public Class FormW3cAndGuamW2Tests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany

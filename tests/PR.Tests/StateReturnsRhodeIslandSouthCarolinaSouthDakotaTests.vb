@@ -3,7 +3,7 @@
 ''' window's state tab opens them: the employee lines of a long TX-17, the interest of the SD 21
 ''' and the quarter mark of the SC WH-1605.
 ''' </summary>
-Public Class Issue59StateFormsTests
+Public Class StateReturnsRhodeIslandSouthCarolinaSouthDakotaTests
     Implements IDisposable
 
     Private ReadOnly co As New TaxFormCompany("Rhode Island,South Carolina,South Dakota")

@@ -3,7 +3,7 @@
 ''' screen's total of the taxes.
 ''' </summary>
 <Collection("PR")>
-Public Class Issue59EntriesTests
+Public Class GrossToNetAndNetToGrossScreensTests
     Implements IDisposable
 
     Private co As New Company("PA,CA")
