@@ -1,5 +1,5 @@
 ''' <summary>
-''' The check screens and rate setups of issue #59: the print-checks window's Cancel, hours typed
+''' The check screens and rate setups: the print-checks window's Cancel, hours typed
 ''' as hours:minutes on a changed check, the locality rates of a state, and un-posting from the G/L.
 ''' </summary>
 <Collection("PR")>

@@ -1,4 +1,4 @@
-''' <summary>The employee screen of issue #59: its pay grid, its save and its direct deposit accounts.</summary>
+''' <summary>The employee screen: its pay grid, its save and its direct deposit accounts.</summary>
 <Collection("PR")>
 Public Class EmployeeScreenTests
     Implements IDisposable

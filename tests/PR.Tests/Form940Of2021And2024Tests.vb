@@ -1,5 +1,5 @@
 ''' <summary>
-''' The federal 940 of 2021 (PR_940_20) and of 2024 (PR_940_23) of issue #57 as the main window's
+''' The federal 940 of 2021 (PR_940_20) and of 2024 (PR_940_23) as the main window's
 ''' federal tab opens them: each state's FUTA wages up to the employee's 7,000 base.
 ''' </summary>
 Public Class Form940Of2021And2024Tests

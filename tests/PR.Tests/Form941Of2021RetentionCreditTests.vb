@@ -1,6 +1,6 @@
 ''' <summary>
-''' The 941 of the first quarter of 2021 (PR_941_21) as the main window's federal tab opens it, for
-''' issue #57: Worksheet 1's employee retention credit.
+''' The 941 of the first quarter of 2021 (PR_941_21) as the main window's federal tab opens it:
+''' Worksheet 1's employee retention credit.
 ''' </summary>
 Public Class Form941Of2021RetentionCreditTests
     Implements IDisposable

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The 941 of 2022 and of 2023 (issue #57) as the main window's federal tab opens them: the
+''' The 941 of 2022 and of 2023 as the main window's federal tab opens them: the
 ''' company's federal ID kept with its hyphen and the designee's PIN longer than its five boxes.
 ''' </summary>
 Public Class Form941Of2022And2023Tests

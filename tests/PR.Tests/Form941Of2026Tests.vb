@@ -1,5 +1,5 @@
 ''' <summary>
-''' The 941 of 2026 (PR_941_26) of issue #57 as the federal tab opens it: the depositor choice saved
+''' The 941 of 2026 (PR_941_26) as the federal tab opens it: the depositor choice saved
 ''' in the payroll header file, the information file for electronic filing, and a print whose form
 ''' image cannot be read.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue #57: the farm workers' returns of 2021 to 2023 (PR_943_21, PR_943_22,
+''' The farm workers' returns of 2021 to 2023 (PR_943_21, PR_943_22,
 ''' PR_943_23) as the federal tab opens them.
 ''' </summary>
 Public Class Form943Of2021To2023Tests

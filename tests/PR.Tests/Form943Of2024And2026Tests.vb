@@ -1,5 +1,5 @@
 ''' <summary>
-''' The farm workers' return (Form 943) of issue #57 as the main window's federal tab opens it for
+''' The farm workers' return (Form 943) as the main window's federal tab opens it for
 ''' 2024 (PR_943_24) and 2026 (PR_943_25): the additional Medicare threshold of a head of household
 ''' and a pre-tax deduction added back to the social security and Medicare wages.
 ''' </summary>

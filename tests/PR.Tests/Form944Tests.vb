@@ -1,5 +1,5 @@
 ''' <summary>
-''' The 944 of issue #57 as the federal tab opens it: the amounts of page 1 of the 2024 return,
+''' The 944 as the federal tab opens it: the amounts of page 1 of the 2024 return,
 ''' and the monthly liability of the 2025 return under a day-first regional setting.
 ''' </summary>
 Public Class Form944Tests

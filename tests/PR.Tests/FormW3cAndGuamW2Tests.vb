@@ -1,5 +1,5 @@
 ''' <summary>
-''' The W-2 and W-3 forms of issue #59: a total of the W-3c left off the print and the employer's
+''' The W-2 and W-3 forms: a total of the W-3c left off the print and the employer's
 ''' address line of the Guam W-2.
 ''' </summary>
 Public Class FormW3cAndGuamW2Tests

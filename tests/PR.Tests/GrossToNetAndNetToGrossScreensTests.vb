@@ -1,5 +1,5 @@
 ''' <summary>
-''' The payroll entry screens of issue #59: typing into the gross-to-net pay grid and the net-to-gross
+''' The payroll entry screens: typing into the gross-to-net pay grid and the net-to-gross
 ''' screen's total of the taxes.
 ''' </summary>
 <Collection("PR")>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The state modules' employee lists of issue 53: Illinois' UI-3/40 (IL_AddEmployeeSUIInfo).
+''' The state modules' employee lists: Illinois' UI-3/40 (IL_AddEmployeeSUIInfo).
 ''' </summary>
 Public Class IllinoisUI340Tests
     Implements IDisposable

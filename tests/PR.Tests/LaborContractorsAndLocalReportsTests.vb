@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue #59, share F: the labor contractor's report follows a subcontractor picked by name, and
+''' The labor contractor's report follows a subcontractor picked by name, and
 ''' the local report leaves out localities withheld only on voided checks.
 ''' </summary>
 <Collection("PR")>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Washington 5208B of issue #59 as the main window's state tab opens it: the page subtotal of
+''' The Washington 5208B as the main window's state tab opens it: the page subtotal of
 ''' the employees' quarter wages, amounts with cents included.
 ''' </summary>
 Public Class StateReturnWashington5208BTests

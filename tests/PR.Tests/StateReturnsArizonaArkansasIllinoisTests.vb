@@ -1,5 +1,5 @@
 ''' <summary>
-''' State returns of issue #53 as the state tab opens them: the interest typed into Arkansas'
+''' State returns as the state tab opens them: the interest typed into Arkansas'
 ''' DWS-ARK-209B reaches its totals, Illinois' IL-941 prints the daily liability of the quarter's
 ''' later months, and Arizona's A1-QRT keeps the cents of a six-figure quarter.
 ''' </summary>

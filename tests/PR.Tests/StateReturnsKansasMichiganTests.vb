@@ -1,5 +1,5 @@
 ''' <summary>
-''' State returns of issue #53 as the main window's state tab opens them: Kansas' KW-5 with its
+''' State returns as the main window's state tab opens them: Kansas' KW-5 with its
 ''' start date cleared, Michigan's UIA 1028 with a rate of three decimals.
 ''' </summary>
 Public Class StateReturnsKansasMichiganTests

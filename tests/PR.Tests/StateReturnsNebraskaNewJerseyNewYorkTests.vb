@@ -1,5 +1,5 @@
 ''' <summary>
-''' State returns of issue #55 as the main window's state tab opens them: Nebraska's UI-11W with no
+''' State returns as the main window's state tab opens them: Nebraska's UI-11W with no
 ''' employees, New York's NYS-45 (Box 41 after the wording of Box 40, and the subtotals of its
 ''' last continuation page) and New Jersey's WR-30 with an end date before the start date.
 ''' </summary>

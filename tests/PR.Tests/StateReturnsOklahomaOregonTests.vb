@@ -1,5 +1,5 @@
 ''' <summary>
-''' State returns of issue #55 as the main window's state tab opens them: Oklahoma's WTH10001
+''' State returns as the main window's state tab opens them: Oklahoma's WTH10001
 ''' (period month, total of the typed lines) and Oregon's employee detail OR-132 (the file handed to
 ''' the viewer).
 ''' </summary>

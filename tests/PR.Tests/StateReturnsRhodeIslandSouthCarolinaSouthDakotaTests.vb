@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Rhode Island, South Carolina and South Dakota state returns of issue #59 as the main
+''' The Rhode Island, South Carolina and South Dakota state returns as the main
 ''' window's state tab opens them: the employee lines of a long TX-17, the interest of the SD 21
 ''' and the quarter mark of the SC WH-1605.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue #59, deposits and direct deposit: a combined tax deposit saved again, the dates of the ACH and
+''' Deposits and direct deposit: a combined tax deposit saved again, the dates of the ACH and
 ''' prenote files, and the federal and state tax accounts the direct deposit company screen saves.
 ''' </summary>
 <Collection("PR")>

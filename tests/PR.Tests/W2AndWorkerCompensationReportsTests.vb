@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue #55, share F: the W-2 run keeps the year's saved statements when it cannot write new
+''' The W-2 run keeps the year's saved statements when it cannot write new
 ''' ones and gives each extra state its own line; the workers' compensation reports print
 ''' employees whose pay has no rate and the company's compensation at each rate; the Oregon
 ''' journal's Job Development Assessment is its rate in percent of the wages.
