@@ -9,7 +9,7 @@ Imports WindowsApplication_PR
 ''' year, the adjust forms' print positions and the quick entry grid.
 ''' </summary>
 <Collection("PR")>
-Public Class JobsScreenMendsTests
+Public Class JobsRibbonScreensTests
 
     <Fact>
     Public Sub TaxDeposit_CombinedDeposit_LabelsItsAmountsByTheState()
