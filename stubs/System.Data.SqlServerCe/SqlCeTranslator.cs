@@ -90,8 +90,7 @@ namespace System.Data.SqlServerCe
         static List<Tok> Tokenize(string sql)
         {
             int pos = 0;
-            var top = Parse(sql, ref pos);
-            return top;
+            return Parse(sql, ref pos);
         }
 
         static List<Tok> Parse(string s, ref int i)
