@@ -1,8 +1,6 @@
 Imports C1.C1Pdf
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Linq
 Imports System.Math
-Imports WelteLin
 Imports System.Data.Linq.SqlClient
 Imports System.Data.SqlClient
 
@@ -26,7 +24,7 @@ Partial Module Module_Calculation
                             Function(target, targetDed) New With {.target = target, .targetDed = targetDed}) _
                             .Where(Function(x) x.target.CheckDate >= datFirstDay And
                                     x.target.CheckDate <= datLastDay And
-                                                                x.target.PR_EmployeeInfo.EmpType <> 3 AndAlso
+                                                                x.target.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso
                                                                 Not x.target.CheckVoid AndAlso
                                                                              x.target.CheckType.Equals(2) And (x.targetDed.StateCode = strState Or x.targetDed.StateCode = strCode) And
                                                                               x.targetDed.PostID = x.target.Id And x.targetDed.IdDescription = DeductionId) _

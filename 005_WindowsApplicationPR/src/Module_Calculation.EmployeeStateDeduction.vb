@@ -9,7 +9,6 @@ Imports C1.Win.C1FlexGrid
 Imports System.Data.Linq.SqlClient
 Imports System.Linq
 Imports System.Data.Linq
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Module Module_Calculation
 #Region "FindAmountExceptTaxInfo"
 
@@ -28,7 +27,7 @@ Partial Module Module_Calculation
             Dim decSum As Decimal? = (From target In db.Main_CheckRegister From targetDed In db.PR_DeductionInformation Where target.IdEmployee.Equals(strEmployeeID) And
                                 (target.CheckDate >= datFirstDay And
                                 target.CheckDate <= datLastDay) And
-                                target.PR_EmployeeInfo.EmpType <> 3 AndAlso
+                                target.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso
                                 Not target.CheckVoid AndAlso
                                 target.CheckType.Equals(2) And
                                 targetDed.StateCode = strState And

@@ -1,7 +1,6 @@
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 Imports Color = System.Drawing.Color
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Calculation
     Friend Function GetStateDeductionAmountExept1099(ByVal datFirstDay As Date, ByVal datLastDay As Date, ByVal strState As String, ByVal DeductionId As PR_DeductionDefault) As Decimal
@@ -17,7 +16,7 @@ Partial Module Module_Calculation
                              From ded In db.PR_DeductionInformation
                              Where _
                              d.CheckDate >= datFirstDay And d.CheckDate <= datLastDay And
-                             d.PR_EmployeeInfo.EmpType <> 3 AndAlso Not d.CheckVoid AndAlso
+                             d.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso Not d.CheckVoid AndAlso
                              d.CheckType.Equals(2) And (ded.StateCode = strState Or ded.StateCode = strCode) And
                              ded.PostID = d.Id And
                              ded.IdDescription = DeductionId

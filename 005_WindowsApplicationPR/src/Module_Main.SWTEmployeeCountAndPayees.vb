@@ -3,7 +3,6 @@ Imports ExtensionMethodsLibrary
 Imports System.Data.Linq.SqlClient
 Imports System.Data.Linq
 Imports System.Math
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Main
     ''' <summary>
@@ -26,7 +25,7 @@ Partial Module Module_Main
                                             c.CheckDate <= datLastDay AndAlso
                                             e.StateCode.Equals(strState) AndAlso
                                             e.SWT AndAlso
-                                            e.EmpType <> 3
+                                            e.EmpType <> PR_EmployeeType._1099
                       Select e.Id Distinct
 
             If lst IsNot Nothing Then iTotal = lst.Count()

@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports C1.Win.C1FlexGrid
 
 Partial Module Module_PostToGL
@@ -30,7 +29,7 @@ Partial Module Module_PostToGL
                                                 On p.Id Equals a.PostID
                                                 Where p.CheckDate >= datBeginDate And
                                                 p.CheckDate <= datEndDate And
-                                                p.CheckType = 3 And p.GLPosted = 0
+                                                p.CheckType = CheckTypeEnum.TaxDeposit And p.GLPosted = 0
                                                 Order By p.CheckDate
                                                 Select New With {.Id = p.Id, .GLPostedFlag = p.GLPosted, .BankAccountID = p.IdCheckingAccount, .CheckNumber = p.CheckNumber, .CheckAmount = p.CheckTotalAmount, .PayeeName = a.PR_TaxDepositPayeeInformation.PayeeName, .TaxAmount = a.TaxAmount, .TaxLiabilityName = a.IdDescription, .CheckDate = p.CheckDate}).ToList
 

@@ -3,7 +3,6 @@ Imports C1.Win.C1FlexGrid
 Imports C1.C1Report
 Imports System.Drawing.Imaging
 Imports AxAcroPDFLib
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Module Module_Report
 
@@ -65,7 +64,7 @@ Partial Module Module_Report
                               Where
                                 CDate(p.CheckDate) >= CDate(strDate1) _
                                 And CDate(p.CheckDate) <= CDate(strDate2) _
-                                And p.PR_EmployeeInfo.EmpType <> 3 _
+                                And p.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 _
                                 And p.PR_EmployeeInfo.WC
                               Select New With {Key .employeeCode = p.IdEmployee, Key .employeeName = p.PR_EmployeeInfo.LName & ", " & p.PR_EmployeeInfo.FName}
 

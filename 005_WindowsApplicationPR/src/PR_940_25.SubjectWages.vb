@@ -1,7 +1,6 @@
 Imports System.Data.SqlServerCe
 Imports System.Linq
 Imports WindowsApplication_PR.MyCompiledQuery
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data
 Imports C1.Win.C1FlexGrid
 Imports System.Data.Linq.SqlClient
@@ -55,7 +54,7 @@ Partial Friend Class PR_940_25
                   And p.Main_CheckRegister.CheckDate <= datLastDay _
                   AndAlso p.Main_CheckRegister.CheckType.Equals(2)) _
                     And p.PayType _
-                    And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+                    And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
                     Order By p.Main_CheckRegister.CheckDate
                     Select empID = p.Main_CheckRegister.IdEmployee,
                               CheckDate = p.Main_CheckRegister.CheckDate,
@@ -79,7 +78,7 @@ Partial Friend Class PR_940_25
        And p.Main_CheckRegister.CheckDate <= datLastDay _
        AndAlso p.Main_CheckRegister.CheckType.Equals(2)) _
          And p.PayType = False _
-         And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> 3
+         And p.Main_CheckRegister.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099
          Order By p.Main_CheckRegister.CheckDate
                       Select empID = p.Main_CheckRegister.IdEmployee,
                               CheckDate = p.Main_CheckRegister.CheckDate,

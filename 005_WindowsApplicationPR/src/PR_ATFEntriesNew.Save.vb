@@ -1,6 +1,5 @@
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Command
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_ATFEntriesNew
     Inherits C1.Win.C1Ribbon.C1RibbonForm
@@ -25,7 +24,7 @@ Partial Friend Class PR_ATFEntriesNew
             Dim bPassViolationDKCK As Boolean = False
             Dim bPassViolationWTCL As Boolean = False
 
-            oNewCheck = New Main_CheckRegister With {.CheckType = 2, .PrEntryMethod = 2, .GLPosted = False}
+            oNewCheck = New Main_CheckRegister With {.CheckType = CheckTypeEnum.Wages, .PrEntryMethod = PR_TypeEntries._ATF, .GLPosted = False}
 
             With oNewCheck
                 .Id = idPrMainEntry

@@ -1,7 +1,6 @@
 Imports System.Windows.Forms
 Imports System.String
 Imports System.Linq.Expressions
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Xml
 Imports System.Xml.XPath
 Imports System.Xml.Linq
@@ -320,7 +319,7 @@ Friend Class PR_AddNewTaxDeposit
             '****************************************************************
             row = New Main_CheckRegister
             With row
-                .CheckType = 3
+                .CheckType = CheckTypeEnum.TaxDeposit
                 .PrEntryMethod = 4
                 .GLPosted = False
                 .UserID = CShort(g_UserID)

@@ -1,6 +1,5 @@
 Imports C1.Win.C1FlexGrid
 Imports C1.Win.C1Input
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Friend Class PR_EditCheck
     Inherits C1.Win.C1Ribbon.C1RibbonForm
@@ -22,7 +21,7 @@ Partial Friend Class PR_EditCheck
             Dim _ICADeduction As Boolean = False
             Dim _EECADeduction As Boolean = False
             _PRCheck = New Main_CheckRegister
-            _PRCheck.CheckType = 2
+            _PRCheck.CheckType = CheckTypeEnum.Wages
             _PRCheck.PrEntryMethod = 0
             _PRCheck.GLPosted = False
             With _PRCheck

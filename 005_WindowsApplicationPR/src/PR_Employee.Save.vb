@@ -1,4 +1,3 @@
-Imports WindowsApplication_PR.WindowsApplication_PR
 Imports System.Data.Linq.SqlClient
 Imports C1.Win.C1FlexGrid
 
@@ -33,7 +32,7 @@ Partial Class PR_Employee
                         If IsNothing(cmbBoxNumber.SelectedItem) Then
                             empInfo.BoxFor1099 = "NONE"
                         Else
-                            empInfo.BoxFor1099 = CStr(cmbBoxNumber.SelectedItem.ToString).ToUpper()
+                            empInfo.BoxFor1099 = cmbBoxNumber.SelectedItem.ToString.ToUpper()
                         End If
                 End Select
                 empInfo.Main_AddressInfo.Address1 = TextBox5.Text & ""

@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports C1.Win.C1FlexGrid
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_GTNEntries
     Inherits C1.Win.C1Ribbon.C1RibbonForm
@@ -22,7 +21,7 @@ Partial Class PR_GTNEntries
         lID = GetNextIdentityNumber("Main_CheckRegister")
 
         Try
-            Dim oCheck As New Main_CheckRegister With {.CheckType = 2, .PrEntryMethod = PR_TypeEntries._GTN, .GLPosted = False}
+            Dim oCheck As New Main_CheckRegister With {.CheckType = CheckTypeEnum.Wages, .PrEntryMethod = PR_TypeEntries._GTN, .GLPosted = False}
             With oCheck
                 'general info
                 .Id = lID

@@ -3,7 +3,6 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports System.Windows.Forms
 Imports C1.Win.C1Report
 Imports System.Runtime.InteropServices
-Imports WindowsApplication_PR.WindowsApplication_PR
 Partial Friend Class PR_LocalRatesLimitsSetup
     Inherits C1.Win.C1Ribbon.C1RibbonForm
     Dim m_intLine As Integer = 0
@@ -389,8 +388,8 @@ Partial Friend Class PR_LocalRatesLimitsSetup
                 Dim deductions = (From d In dbcon.Main_CheckRegister
                                   Join check In dbcon.PR_DeductionInformation On d.Id Equals check.PostID
                                   Where d.CheckDate.Value.Year = g_Year AndAlso Not d.CheckVoid AndAlso
-                    d.CheckType = 2 And
-                    d.PR_EmployeeInfo.EmpType <> 3 AndAlso
+                    d.CheckType = CheckTypeEnum.Wages And
+                    d.PR_EmployeeInfo.EmpType <> PR_EmployeeType._1099 AndAlso
                     check.LocalID = rateInfo.IdLocalCode
                                   Select check.StateCode, check.IdDescription, check.PR_LocalityCode.TaxCode, check.Amount).ToList
 

@@ -1,5 +1,4 @@
 Imports WindowsApplication_PR.Module_TimeCard
-Imports WindowsApplication_PR.WindowsApplication_PR
 
 Partial Class PR_NTGEntries
     Inherits C1.Win.C1Ribbon.C1RibbonForm
@@ -19,8 +18,8 @@ Partial Class PR_NTGEntries
         int_id = GetNextIdentityNumber("dbo.Main_CheckRegister")
 
         Try
-            rc.CheckType = 2
-            rc.PrEntryMethod = 3
+            rc.CheckType = CheckTypeEnum.Wages
+            rc.PrEntryMethod = PR_TypeEntries._NTG
             rc.GLPosted = False
 
             With rc

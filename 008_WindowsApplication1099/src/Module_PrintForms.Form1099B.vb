@@ -1,7 +1,5 @@
-Imports CuteDB
 Imports System.Drawing.Printing
 Imports C1.C1Pdf
-Imports WindowsApplication_1099.WindowsApplication_1099
 Imports C1.C1Excel
 Imports C1.Win.C1FlexGrid
 Partial Module Module_PrintForms
@@ -28,7 +26,7 @@ Partial Module Module_PrintForms
         Dim fillInfo As Boolean = False
         ' Only gates the "Account number" text. It is true for Copy B and for the branch with no
         ' background image.
-        Dim muted As Boolean = False
+        Dim showAccountNumber As Boolean = False
         Dim img As Image = Nothing
         ' The background is chosen by copy type and tax year. For a year with no matching case,
         ' img stays Nothing.
@@ -63,7 +61,7 @@ Partial Module Module_PrintForms
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             offsetY = 396
-            muted = True
+            showAccountNumber = True
             fillInfo = True
         ElseIf g_My1099Copy = "Copy 1-State/City/Local" Then
             Select Case g_strYear
@@ -100,11 +98,11 @@ Partial Module Module_PrintForms
             End Select
             C1PdfDocument1.DrawImage(img, C1PdfDocument1.PageRectangle)
             offsetY = 396
-            muted = False
+            showAccountNumber = False
         Else
             offsetY = 396
             fillInfo = True
-            muted = True
+            showAccountNumber = True
         End If
         r = C1PdfDocument1.PageRectangle
         stf = New StringFormat
@@ -285,7 +283,7 @@ Partial Module Module_PrintForms
 
                         ms = ""
                         r.X = x + 253
-                        If muted Then
+                        If showAccountNumber Then
                             C1PdfDocument1.DrawString(ms, ft, Brushes.Black, r, stf)
                         End If
 

@@ -144,9 +144,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             month = ((DateTime)date.Value).Month;
             day = ((DateTime)date.Value).Day;
 
-            DateTime d = new DateTime(year, month, day);
-
-            return d;
+            return new DateTime(year, month, day);
         }
 
         /// <summary>
@@ -314,7 +312,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// This expects month/day/year text split on '/'. For example, "12/31/2013" becomes 31
         /// December 2013. Any other shape throws.
         /// </summary>
-        private DateTime UseThisTime(string date)
+        private DateTime ParseMonthDayYear(string date)
         {
             string[] dateArr = date.Split('/');
 
@@ -326,9 +324,7 @@ namespace WindowsApplication_AP.Presentation_Layer
             day = int.Parse(dateArr[1]);
             year = int.Parse(dateArr[2]);
 
-            DateTime d = new DateTime(year, month, day);
-
-            return d;
+            return new DateTime(year, month, day);
         }
 
         /// <summary>

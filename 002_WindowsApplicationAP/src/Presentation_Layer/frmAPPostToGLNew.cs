@@ -215,16 +215,12 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// </summary>
         private ChartOfAccounts GetCOAInfo(long idCoa)
         {
-            ChartOfAccounts coa = coas.Find(i => i.id == idCoa);
-
-            return coa;
+            return coas.Find(i => i.id == idCoa);
         }
 
         private MainVendor GetVendorInfo(long idVendor)
         {
-            MainVendor vendor = vendors.Find(i => i.id == idVendor);
-
-            return vendor;
+            return vendors.Find(i => i.id == idVendor);
         }
 
         private void btnClose_Click(object sender, EventArgs e)
@@ -543,7 +539,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// details in three range queries, keyed by the lowest and highest ids. Records are then
         /// looked up in memory instead of one query per detail.
         /// </summary>
-        private void PostingEntriesCashBasis1()
+        private void PostingEntriesCashBasisByIdRange()
         {
 
 
@@ -1144,7 +1140,7 @@ namespace WindowsApplication_AP.Presentation_Layer
         /// Same as PostingEntriesAccrual, but it also preloads the ledger details for the unposted
         /// invoices by id range into globalAPLedgerDetails.
         /// </summary>
-        private void PostingEntriesAccrual1()
+        private void PostingEntriesAccrualByIdRange()
         {
             DateTime startDate = Convert.ToDateTime(dateFrom.Text);
 

@@ -51,25 +51,25 @@ namespace WindowsApplication_GL
         public const string entryNum = "id";
         public const string vendorCode = "vendorID";
         public const string vendorName = "vendorName";
-        public const string address = "idAddressInfo";
-        public const string city = "comments";
-        public const string state = "federalId";
-        public const string zip = "type1099";
-        public const string phone = "boxNumber1099";
-        public const string website = "accountNumber";
-        public const string email = "paymentTerms";
-        public const string terms = "discountPercentage";
-        public const string fax = "numberOfDaysForDiscount";
-        public const string companyNumCaps = "journalID";
+        public const string addressInfoId = "idAddressInfo";
+        public const string comments = "comments";
+        public const string federalId = "federalId";
+        public const string type1099 = "type1099";
+        public const string boxNumber1099 = "boxNumber1099";
+        public const string vendorAccountNumber = "accountNumber";
+        public const string paymentTerms = "paymentTerms";
+        public const string discountPercentage = "discountPercentage";
+        public const string daysForDiscount = "numberOfDaysForDiscount";
+        public const string journalCode = "journalID";
         public const string journalName = "journalName";
         public const string acctNumber = "accountNumber";
         public const string acctName = "accountName";
         public const string acctNum = "AccountNumber";
-        public const string testingNum = "idGroup";
-        public const string db = "accountActive";
-        public const string cr = "accountCashFlow";
-        public const string date_tx = "accountConsolidateThru";
-        public const string refNum = "accountType";
+        public const string groupId = "idGroup";
+        public const string accountActive = "accountActive";
+        public const string accountCashFlow = "accountCashFlow";
+        public const string accountConsolidateThru = "accountConsolidateThru";
+        public const string accountType = "accountType";
         public const string DeptNum = "departmentID";
         public const string deptDesc = "departmentName";
         // the GL entry screen's grid columns
@@ -290,7 +290,7 @@ namespace WindowsApplication_GL
         public const string BUSINESS_YEAR_END_DEFAULT = "12";
     }
 
-    static class EnumReportAzp
+    static class EnumReportPlaceholders
     {
         public const string ELEMENT_NAME = "\n";
     }

@@ -288,7 +288,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     else
                     {
                         //Year End Close.
-                        if (glSetup.businessYearEnd.Equals("12"))
+                        if (glSetup.businessYearEnd.Equals(Globals.endDateDec31))
                         {
                             // With a December year end, a valid range must start and end in the
                             // same calendar year.
@@ -447,7 +447,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             // Year End Close Section
             int year = DateTime.Today.Year;
 
-            if (glSetup.businessYearEnd == "12")
+            if (glSetup.businessYearEnd == Globals.endDateDec31)
             {
                 if (userOptions.endDate.Value.Year == year)
                 {
@@ -513,7 +513,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             DateTime beginDateParam = convertToDateTime(dateStarting);
             DateTime endDateParam = convertToDateTime(dateEnding);
 
-            if (!glSetup.businessYearEnd.Equals("12"))
+            if (!glSetup.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 int bizFinancialMonth = Int32.Parse(glSetup.businessYearEnd);
                 // For a non-December year end, the budget query starts at the first day of the
@@ -535,9 +535,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 if (costCountExist.Count == 0)
                 {
-                    List<BudgetTable> postgreSQLCount = budgetObj.FindAll(i => i.monthlyAmount != 0);
+                    List<BudgetTable> otherModeBudgets = budgetObj.FindAll(i => i.monthlyAmount != 0);
 
-                    if (postgreSQLCount.Count > 0)
+                    if (otherModeBudgets.Count > 0)
                     {
                         MessageBox.Show("When Select.Select Budget Setup is configured for Yearly Budget. It is necessary that the Yearly Budget has all the data entered. Some Accounts are currently configured for Month Budget and this will lead to discrepancy in the report.", "System Message",
                                 MessageBoxButtons.OK, MessageBoxIcon.Hand);
@@ -552,9 +552,9 @@ namespace WindowsApplication_GL.Presentation_Layer
 
                 if (costCountExist.Count == 0)
                 {
-                    List<BudgetTable> postgreSQLCount = budgetObj.FindAll(i => i.yearlyAmount != 0);
+                    List<BudgetTable> otherModeBudgets = budgetObj.FindAll(i => i.yearlyAmount != 0);
 
-                    if (postgreSQLCount.Count > 0)
+                    if (otherModeBudgets.Count > 0)
                     {
                         MessageBox.Show("When Select.Select Budget Setup is configured for Monthy Budget. It is necessary that the Monthly Budget has all the data entered. Some Accounts are currently configured for Yearly Budget and this will lead to discrepancy in the report.", "System Message",
                             MessageBoxButtons.OK, MessageBoxIcon.Hand);
@@ -769,20 +769,17 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private int CheckForAPUnpostedEntries()
         {
-            int entriesNotPosted = glc.APEntriesNotPostedToGL();
-            return entriesNotPosted;
+            return glc.APEntriesNotPostedToGL();
         }
 
         private int CheckForARUnpostedEntries()
         {
-            int arEntriesNotPosted = glc.AREntriesNotPostedToGL();
-            return arEntriesNotPosted;
+            return glc.AREntriesNotPostedToGL();
         }
 
         private int CheckForPRUnpostedEntries()
         {
-            int prEntriesNotPosted = glc.PREntriesNotPostedToGL();
-            return prEntriesNotPosted;
+            return glc.PREntriesNotPostedToGL();
         }
 
         private void btnCancel_Click(System.Object sender, System.EventArgs e)

@@ -140,7 +140,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // Any account of type 9 sets beginningInventory to 9. buildDataForBSReport then leaves
             // profit and loss opening balances out of net profit or loss.
-            ChartOfAccountsTable coa = coas.Find(i => i.accountType == 9);
+            ChartOfAccountsTable coa = coas.Find(i => i.accountType == (int)chartOfAccounts.inventoryBegin);
 
             if (coa != null)
                 beginningInventory = 9;
@@ -419,7 +419,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 reportBSTable.deptStr = addressInfo.phone;
 
                 // A preparer equal to the element name placeholder is blanked on the cover sheet.
-                if (reportBSTable.preparedBy.Equals(EnumReportAzp.ELEMENT_NAME))
+                if (reportBSTable.preparedBy.Equals(EnumReportPlaceholders.ELEMENT_NAME))
                     reportBSTable.preparedBy = string.Empty;
 
                 if (reportBSTable.deptStr.Equals(string.Empty))
@@ -618,8 +618,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         /// </summary>
         private decimal consolidateGLEntries(ChartOfAccountsTable coa)
         {
-            decimal glEntriesConsolidateTotal = recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
-            return glEntriesConsolidateTotal;
+            return recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
         }
 
         /// <summary>

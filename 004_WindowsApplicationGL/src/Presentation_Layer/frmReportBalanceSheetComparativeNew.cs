@@ -1422,8 +1422,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private List<ReportBSComparativeTable> consolidateTheseAccounts(List<ReportBSComparativeTable> accounts, float startAcctNum, float endAcctNum)
         {
-            List<ReportBSComparativeTable> entries = accounts.FindAll(i => i.accountNumber >= startAcctNum && i.accountNumber <= endAcctNum);
-            return entries;
+            return accounts.FindAll(i => i.accountNumber >= startAcctNum && i.accountNumber <= endAcctNum);
         }
 
         private List<ReportBSComparativeTable> getConsolidateAccounts(List<ReportBSComparativeTable> accounts)
@@ -1534,7 +1533,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // The account with accountType 9 is stored as beginningInventory. Its opening balance
             // is left out of the current-year and prior-year net profit or loss.
-            ChartOfAccountsTable account = coas.Find(i => i.accountType == 9);
+            ChartOfAccountsTable account = coas.Find(i => i.accountType == (int)chartOfAccounts.inventoryBegin);
             if (account != null)
             {
                 beginningInventory = account.id;

@@ -141,7 +141,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private void initData()
         {
             coas = glc.populateChartOfAccounts();
-            ChartOfAccountsTable beginningInv = coas.Find(x => x.accountType == 9);
+            ChartOfAccountsTable beginningInv = coas.Find(x => x.accountType == (int)chartOfAccounts.inventoryBegin);
             if (beginningInv != null)
             {
                 beginningInventory = beginningInv.id;
@@ -546,7 +546,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             // A year end of "12" means a calendar year; any other value is parsed as the last
             // month of the fiscal year and must be a number or int.Parse throws.
-            if (glSetUp.businessYearEnd.Equals("12"))
+            if (glSetUp.businessYearEnd.Equals(Globals.endDateDec31))
             {
                 options.startDate = new DateTime(options.endDate.Value.Year, 1, 1);
                 year = options.endDate.Value.Year;
@@ -646,8 +646,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private decimal consolidateGLEntries(ChartOfAccountsTable coa)
         {
-            decimal sum = recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
-            return sum;
+            return recordsForBSReport.FindAll(i => i.accountNumber >= coa.accountNumber && i.accountNumber <= coa.accountConsolidateThru).Sum(i => i.debitAmount + i.creditAmount);
         }
 
         private decimal consolidateMasterEntries(ChartOfAccountsTable coa, List<ChartOfAccountsTable> accounts)

@@ -404,8 +404,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private decimal setAmountTotalsConsolidated(ChartOfAccountsTable acct, List<ChartOfAccountsTable> acctGroupEntries, List<ReportPLComparativeTable> glEntries, ReportOptions options)
         {
-            decimal total = consolidateGLEntries(acct, glEntries);
-            return total;
+            return consolidateGLEntries(acct, glEntries);
         }
 
         private decimal consolidateGLEntries(ChartOfAccountsTable coa, List<ReportPLComparativeTable> accountEntries)
@@ -443,7 +442,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             decimal total = glEntries(acct, acctEntries);
 
             // Type 9 accounts get only their ledger movements, without a master opening balance.
-            if (acct.accountType != 9)
+            if (acct.accountType != (int)chartOfAccounts.inventoryBegin)
                 total += getOpeningBalancesFromMaster(acct.id, year, idDept);
 
             return total;
@@ -453,7 +452,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             decimal total = glEntries(acct, acctEntries);
 
-            if (acct.accountType != 9)
+            if (acct.accountType != (int)chartOfAccounts.inventoryBegin)
                 total += getOpeningBalancesFromMaster(acct.id, options.endDate.Value.Year, options.idDept);
 
             return total;

@@ -477,8 +477,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Matches the row's accountNumber against the chart entry's id, not its account
             // number, and sums only fromToAccountTotal, even when given the year-to-date rows.
-            decimal total = accountEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
-            return total;
+            return accountEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
         }
 
 
@@ -502,8 +501,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private decimal glEntries(ChartOfAccountsTable coa, List<ReportPLTable> currentEntries)
         {
-            decimal total = currentEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
-            return total;
+            return currentEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
         }
 
 
@@ -513,7 +511,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             decimal amount = glEntries(coa, fromToColumnEntries);
             // Accounts of type 9 get no opening balance from master added.
-            if (coa.accountType != 9)
+            if (coa.accountType != (int)chartOfAccounts.inventoryBegin)
                 amount += getOpeningBalancesFromMaster(coa.id);
             if (glSetUp.truncateCentsOnBalanceSheet == true)
                 amount = Math.Round(amount, 0);
@@ -526,7 +524,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private decimal ytdColumn(ChartOfAccountsTable coa, List<ReportPLTable> ytdColumnEntries)
         {
             decimal amount = glEntries(coa, ytdColumnEntries);
-            if (coa.accountType != 9)
+            if (coa.accountType != (int)chartOfAccounts.inventoryBegin)
                 amount += getOpeningBalancesFromMaster(coa.id);
             if (glSetUp.truncateCentsOnBalanceSheet == true)
                 amount = Math.Round(amount, 0);
@@ -542,8 +540,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 // Rounded to one decimal place: 250 of 1,000 gives 25.0. A zero whole returns 0
                 // rather than dividing by zero.
-                decimal percent = Math.Round((accountAmount / wholeAmount) * 100, 1);
-                return percent;
+                return Math.Round((accountAmount / wholeAmount) * 100, 1);
             }
             else
                 return 0.00m;

@@ -336,8 +336,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (entry != null)
             {
-                idMaster = (long)entry.id;
-                bal = (decimal)entry.openingBalance;
+                idMaster = entry.id;
+                bal = entry.openingBalance;
             }
             else
                 idMaster = 0;
@@ -377,8 +377,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             if (entry != null)
             {
-                idMaster = (long)entry.id;
-                bal = (decimal)entry.openingBalance;
+                idMaster = entry.id;
+                bal = entry.openingBalance;
             }
             else
                 idMaster = 0;
@@ -535,8 +535,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         private int getCurrentYear()
         {
             DateTime d = DateTime.Today;
-            int year = d.Year;
-            return year;
+            return d.Year;
         }
 
         /// <summary>
@@ -563,8 +562,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private MainDeleteHistoryTable GetMainDeleteHistory(long idMainDeleteHistory)
         {
-            MainDeleteHistoryTable entry = glc.PopulateMainDelteHistory(idMainDeleteHistory);
-            return entry;
+            return glc.PopulateMainDelteHistory(idMainDeleteHistory);
         }
 
         /// <summary>

@@ -302,15 +302,15 @@ namespace WindowsApplication_GL.Presentation_Layer
             // With a December business year end, only an end date in the current year Y is tested.
             // It passes when the last close is in Y or Y-1. Any other end year falls through and
             // returns true.
-            if (glSetup.businessYearEnd == "12")
+            if (glSetup.businessYearEnd == Globals.endDateDec31)
             {
-                if ((int)userOptions.endDate.Value.Year == todayYear)
+                if (userOptions.endDate.Value.Year == todayYear)
                 {
                     //user is inquiring for this year.
-                    if ((int)userOptions.endDate.Value.Year == (int)glYearEndClose.date.Value.Year)
+                    if (userOptions.endDate.Value.Year == glYearEndClose.date.Value.Year)
                         return true;
 
-                    if ((int)userOptions.endDate.Value.Year - 1 == (int)glYearEndClose.date.Value.Year)
+                    if (userOptions.endDate.Value.Year - 1 == glYearEndClose.date.Value.Year)
                         return true;
 
                     return false;
