@@ -741,7 +741,7 @@ Partial Class PR_940_20
         Me.C1PdfDocument1.Security.AllowCopyContent = False
         Me.C1PdfDocument1.Security.AllowEditAnnotations = False
         Me.C1PdfDocument1.Security.AllowEditContent = False
-        Me.C1PdfDocument1.Security.OwnerPassword = "<OWNER_PASSWORD>"
+        Me.C1PdfDocument1.Security.OwnerPassword = System.Guid.NewGuid().ToString("N")
         Me.C1PdfDocument1.Security.UserPassword = "<USER_PASSWORD>"
         Me.C1PdfDocument1.UseFileCaching = False
         '

@@ -164,7 +164,7 @@ Partial Class PR_940_25
         Me.C1PdfDocument1.Security.AllowCopyContent = False
         Me.C1PdfDocument1.Security.AllowEditAnnotations = False
         Me.C1PdfDocument1.Security.AllowEditContent = False
-        Me.C1PdfDocument1.Security.OwnerPassword = "orange"
+        Me.C1PdfDocument1.Security.OwnerPassword = System.Guid.NewGuid().ToString("N")
         Me.C1PdfDocument1.Security.UserPassword = "orange"
         Me.C1PdfDocument1.UseFileCaching = False
         '

@@ -163,7 +163,7 @@ Partial Class PR_940_26
         Me.C1PdfDocument1.Security.AllowCopyContent = False
         Me.C1PdfDocument1.Security.AllowEditAnnotations = False
         Me.C1PdfDocument1.Security.AllowEditContent = False
-        Me.C1PdfDocument1.Security.OwnerPassword = "PDF_PASSWORD_PLACEHOLDER"
+        Me.C1PdfDocument1.Security.OwnerPassword = System.Guid.NewGuid().ToString("N")
         Me.C1PdfDocument1.Security.UserPassword = "PDF_PASSWORD_PLACEHOLDER"
         Me.C1PdfDocument1.UseFileCaching = False
         '

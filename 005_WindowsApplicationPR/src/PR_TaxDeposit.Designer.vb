@@ -189,7 +189,7 @@ Partial Class PR_TaxDeposit
         Me.C1PdfDocument1.Security.AllowCopyContent = False
         Me.C1PdfDocument1.Security.AllowEditAnnotations = False
         Me.C1PdfDocument1.Security.AllowEditContent = False
-        Me.C1PdfDocument1.Security.OwnerPassword = "<PDF_OWNER_PASSWORD>"
+        Me.C1PdfDocument1.Security.OwnerPassword = System.Guid.NewGuid().ToString("N")
         Me.C1PdfDocument1.Security.UserPassword = "<PDF_USER_PASSWORD>"
         Me.C1PdfDocument1.UseFileCaching = False
         '
