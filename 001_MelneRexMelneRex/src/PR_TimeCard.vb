@@ -206,8 +206,8 @@ Partial Public Class PR_TimeCard
     End Property
     
     ''' <summary>
-    ''' This maps EmployeeID to PR_EmployeeInfo.Id. The setter replaces only the entity and leaves
-    ''' EmployeeID as it is.
+    ''' This maps EmployeeID to PR_EmployeeInfo.Id. The setter replaces the entity and sets
+    ''' EmployeeID to the new employee's Id.
     ''' </summary>
     <Global.System.Data.Linq.Mapping.AssociationAttribute(Name:="EmpID", Storage:="_PR_EmployeeInfo", ThisKey:="EmployeeID,EmployeeID,EmployeeID,EmployeeID", OtherKey:="Id,Id,Id,Id", IsForeignKey:=true)>  _
     Public Property PR_EmployeeInfo() As PR_EmployeeInfo
