@@ -29,6 +29,16 @@ Partial Class PrintPreviewForm
         Friend WithEvents Report As C1.C1Report.C1Report
 
     <DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.FirstSeparatorButton = New System.Windows.Forms.ToolBarButton()
+        Me.tbbtnPrint = New System.Windows.Forms.ToolBarButton()
+        Me.tbbtnFirst = New System.Windows.Forms.ToolBarButton()
+        Me.tbbtnPrev = New System.Windows.Forms.ToolBarButton()
+        Me.tbbtnNext = New System.Windows.Forms.ToolBarButton()
+        Me.tbbtnLast = New System.Windows.Forms.ToolBarButton()
+        Me.SeparatorButton = New System.Windows.Forms.ToolBarButton()
+        Me.ZoomButton = New System.Windows.Forms.ToolBarButton()
+        Me.PreviewPane = New C1.Win.C1Preview.C1PreviewPane()
+        Me.Report = New C1.C1Report.C1Report()
 
         currentInstance = Me
 
