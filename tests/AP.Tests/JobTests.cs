@@ -498,6 +498,31 @@ namespace AP.Tests
         }
 
         [Fact]
+        public void HistoryReport_ThePaymentReadByCheckDates_CarriesItsVendorAndCheckingAccount()
+        {
+            using (var co = Company.WithChart())
+            {
+                co.Invoice("INV-1", 7510, 250m, -20);
+                co.PayAll();
+
+                Type apDatabase = typeof(frmAPMain).Assembly.GetType("WindowsApplication_AP.Business_Layer.APDatabase");
+                var options = new WindowsApplication_AP.Business_Layer.HistoryReportOptions { startDate = DateTime.Today.AddMonths(-2), endDate = DateTime.Today.AddMonths(1) };
+                var payment = (WindowsApplication_AP.Business_Layer.APPayments)apDatabase.GetMethod("readAPPayments", new[] { options.GetType() })
+                    .Invoke(Activator.CreateInstance(apDatabase, true), new object[] { options });
+
+                using (var db = co.Context())
+                {
+                    AP_Payments check = db.AP_Payments.Single();
+                    Assert.Equal("1001", payment.checkNumber);
+                    Assert.Equal(check.VendorName, payment.vendorName);
+                    Assert.Equal(check.CheckingAccount, payment.checkingAccount);
+                    Assert.NotEmpty(payment.vendorName);
+                    Assert.NotEmpty(payment.checkingAccount);
+                }
+            }
+        }
+
+        [Fact]
         public void PostedToGLReport_ListsTheDebitAndCreditOfEachPostedInvoice()
         {
             using (var co = Company.WithChart())

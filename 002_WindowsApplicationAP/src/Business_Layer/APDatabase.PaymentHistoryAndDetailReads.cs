@@ -35,6 +35,8 @@ namespace WindowsApplication_AP.Business_Layer
                                   datePostedGL = apPayments.DatePostedGL,
                                   idLedger = apPayments.IdLedger == null ? 0 : (long)apPayments.IdLedger,
                                   postedGL = apPayments.PostedGL == null ? false : (bool)apPayments.PostedGL,
+                                  vendorName = apPayments.VendorName,
+                                  checkingAccount = apPayments.CheckingAccount,
                                   amtToPay = (decimal)apPayments.AmtToPay,
                               }).FirstOrDefault();
             }
