@@ -45,11 +45,11 @@ namespace WindowsApplication_AP.Presentation_Layer
             // This call is required by the designer.
             InitializeComponent();
             // The order matters here. coas must be loaded before the combos bind to it, and the
-            // number combo's preselection writes into the name combo.
+            // name combo must be bound before the number combo's preselection writes into it.
             InitForm(apAccountPayableFound);
             InitCoas();
-            InitCmbAcctNum(idCoa);
             InitCmbAcctName();
+            InitCmbAcctNum(idCoa);
         }
 
         private void InitForm(bool apAccountPayableFound)
