@@ -76,9 +76,11 @@ namespace WindowsApplication_AP
                 InitForm(true);
             else
                 InitForm(false);
-            // InitCmbAcctNum sets cmbAcctName.Text before cmbAcctName is bound by InitCmbAcctName.
-            InitCmbAcctNum(idCoa);
+            // coas is read again first, so the name combo also lists an account CreateAPAccount
+            // has just added; the name combo is bound before InitCmbAcctNum sets cmbAcctName.Text.
+            InitCoas();
             InitCmbAcctName();
+            InitCmbAcctNum(idCoa);
         }
 
         private void InitForm(bool apAccountPayableFound)
