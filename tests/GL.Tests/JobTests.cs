@@ -72,6 +72,66 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void CheckWriting_AnEditThatReplacesEveryLineKeepsOnlyTheNewLines()
+        {
+            Main_CheckingAccounts bank;
+            using (MyDatabaseContext db = company.Db())
+                bank = db.Main_CheckingAccounts.Single();
+            frmAddNewGLCheck check = new frmAddNewGLCheck(0);
+            GLCompany.Field<C1Combo>(check, "cmbVendorName").Text = "Corner Garage";
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(check, "grdDebit");
+            grid.Rows.Count = 3;
+            grid[1, "accountNumber"] = "5010";
+            grid[1, "accountName"] = "Cost of Goods Sold";
+            grid[1, "accountAmount"] = "120.00";
+            grid[1, "description"] = company.AccountId(5010).ToString();
+            GLCompany.Field<C1TextBox>(check, "txtDebitTotalAmount").Text = "120.00";
+            GLCompany.Answering(() => GLCompany.Call(check, "btnSave_Click", null, EventArgs.Empty));
+            check.Dispose();
+            long idLedger;
+            using (MyDatabaseContext db = company.Db())
+                idLedger = db.GL_Ledger.Single(l => l.VendorItemDesc == "Corner Garage").Id;
+
+            // The check is opened again, its one line is deleted and a line on another account is
+            // entered in its place.
+            frmAddNewGLCheck edit = null;
+            GLCompany.Answering(() => edit = new frmAddNewGLCheck(idLedger));
+            grid = GLCompany.Field<C1FlexGrid>(edit, "grdDebit");
+            Assert.Equal(company.AccountId(5010).ToString(), grid[1, "description"]);
+            grid.Rows.Remove(1);
+            grid.Rows.Count = 3;
+            grid[1, "accountNumber"] = "7510";
+            grid[1, "accountName"] = "Rent";
+            grid[1, "accountAmount"] = "80.00";
+            grid[1, "description"] = company.AccountId(7510).ToString();
+            GLCompany.Field<C1TextBox>(edit, "txtDebitTotalAmount").Text = "80.00";
+            GLCompany.Answering(() => GLCompany.Call(edit, "btnSave_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Ledger ledger = db.GL_Ledger.Single(l => l.Id == idLedger);
+                var lines = db.GL_LedgerDetails.Where(d => d.IdLedger == idLedger).ToList();
+                try
+                {
+                    Assert.Equal(80m, lines.Single(d => d.Credit == false).Amount);
+                    Assert.Equal(company.AccountId(7510), lines.Single(d => d.Credit == false).IdAccount);
+                    Assert.Equal(80m, lines.Single(d => d.Credit == true && d.IdAccount == company.AccountId(1010)).Amount);
+                }
+                finally
+                {
+                    db.Main_CheckRegister.DeleteAllOnSubmit(db.Main_CheckRegister.Where(r => r.Id == ledger.IdMainCheckRegister));
+                    Main_CheckingAccounts after = db.Main_CheckingAccounts.Single();
+                    after.AccountBalance = bank.AccountBalance;
+                    after.LastCheckNumber = bank.LastCheckNumber;
+                    db.GL_LedgerDetails.DeleteAllOnSubmit(lines);
+                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    db.SubmitChanges();
+                }
+            }
+            edit.Dispose();
+        }
+
+        [Fact]
         public void Journals_AddsTheJournalTypedOnTheAddScreen()
         {
             frmAddNewGLJournal add = new frmAddNewGLJournal();

@@ -82,11 +82,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             List<LedgerDetailsTable> saveLdgrDeltLs = currentLedgerDetails.FindAll(ld => ld.id == 0);
             decimal subAmount = 0;
 
-            if (updateLdgrDeltLs.Count > 0)
+            if (updateLdgrDeltLs.Count > 0 || currentLedgerDetailsPriorValues.Count > 0)
             {
                 // Prior detail lines whose ids are not among the updated lines were removed from
-                // the grid, so their rows are deleted. This runs only inside this branch, when at
-                // least one existing line is still present.
+                // the grid, so their rows are deleted, also when no existing line is left.
                 List<LedgerDetailsTable> priorValues =
                                     currentLedgerDetailsPriorValues.Where(ld => updateLdgrDeltLs.Select(n => n.id).
                                                                                                     Contains(ld.id) == false).ToList();
