@@ -8,8 +8,9 @@ using WindowsApplication_GL.Presentation_Layer;
 namespace GL.Tests
 {
     /// <summary>
-    /// The chart of accounts read with an account whose active flag was never set, and the GL
-    /// entries screen with its date left empty, on the company of GLCompany.
+    /// The chart of accounts read with an account whose active flag was never set, the ledger
+    /// report rows by month, and the GL entries screen with its date left empty, on the company of
+    /// GLCompany.
     /// </summary>
     [Collection("GL company")]
     public class DataAndCheckTests
@@ -54,6 +55,20 @@ namespace GL.Tests
                     db.SubmitChanges();
                 }
             }
+        }
+
+        [Fact]
+        public void LedgerReportRows_GiveEachDetailLineItsAmountInTheMonthOfItsEntry()
+        {
+            List<object> rows = null;
+            GLCompany.Answering(() => rows = (List<object>)GLCompany.Call(new GLController(), "populateAll"));
+
+            Func<object, string, object> value = (row, name) => row.GetType().GetProperty(name).GetValue(row);
+            object rent = Assert.Single(rows, r => Convert.ToDouble(value(r, "Account")) == 7510 && Equals(value(r, "credit"), false));
+            Assert.Equal(2026, value(rent, "year"));
+            Assert.Equal(400m, Convert.ToDecimal(value(rent, "jun")));
+            Assert.Equal(0m, Convert.ToDecimal(value(rent, "may")));
+            Assert.Contains(rows, r => Convert.ToDouble(value(r, "Account")) == 1010 && Equals(value(r, "credit"), true) && Convert.ToDecimal(value(r, "jun")) == 400m);
         }
 
         [Fact]

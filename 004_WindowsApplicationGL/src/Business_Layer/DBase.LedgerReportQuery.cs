@@ -12,10 +12,10 @@ namespace WindowsApplication_GL.Business_Layer
 	internal partial class DBase
 	{
 		/// <summary>
-		/// Builds the ledger report query: each detail line becomes one row keyed by year, account,
+		/// Reads the ledger report rows: each detail line becomes one row keyed by year, account,
 		/// department and credit side, with its amount in exactly one month column.
 		/// </summary>
-		public void getAll()
+		public List<object> getAll()
 		{
 			List<object> list = new List<object>();
 			try
@@ -27,7 +27,7 @@ namespace WindowsApplication_GL.Business_Layer
 				Table<GL_LedgerDetails> iDDS2 = dbMyDB.GL_LedgerDetails;
 				// Both joins are inner joins, so a detail line whose IdLedger or IdAccount is
 				// null, or has no match, is left out of the rows.
-				_ = from GL_Ledger l in iDDS
+				list.AddRange(from GL_Ledger l in iDDS
 					join GL_LedgerDetails ld in iDDS2 on (long?)l.Id equals ld.IdLedger
 					select new
 					{
@@ -54,7 +54,7 @@ namespace WindowsApplication_GL.Business_Layer
 						oct = ((joinedTables.ledger.EntryDate.Value.Month == 10) ? joinedTables.ledgerDetails.Amount : 0),
 						nov = ((joinedTables.ledger.EntryDate.Value.Month == 11) ? joinedTables.ledgerDetails.Amount : 0),
 						dec = ((joinedTables.ledger.EntryDate.Value.Month == 12) ? joinedTables.ledgerDetails.Amount : 0)
-					};
+					});
 			}
 			catch (Exception ex)
 			{
@@ -66,6 +66,7 @@ namespace WindowsApplication_GL.Business_Layer
 				// Runs on both success and failure, so the connection is closed either way.
 				dbMyDB.Connection.Close();
 			}
+			return list;
 		}
 	}
 }

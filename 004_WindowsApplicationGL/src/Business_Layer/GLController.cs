@@ -171,9 +171,9 @@ namespace WindowsApplication_GL.Business_Layer {
       database.initDataForReports();
     }
     [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-    public void populateAll()
+    public List<object> populateAll()
     {
-      database.getAll();
+      return database.getAll();
     }
     [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     public void SaveMainDeleteHistory(MainDeleteHistoryTable deleteEntry)
