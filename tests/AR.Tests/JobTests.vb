@@ -363,6 +363,26 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub LateCharges_WithAutomaticNumbering_NumberTheChargesOneAfterAnother()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today.AddDays(-60), 200D)
+        co.AddInvoice(id, "1002", Today.AddDays(-50), 100D)
+        Module_Invoice.SaveNextInvoiceNumberToUse(7001)
+        Utility.g_blnUseAutoInvoiceNumbering_Setup = True
+        co.Driving(Sub() co.Press(co.Main.rbtnCalculateLateCharges),
+                   Company.On(Of AR_CalculateLateCharges)(Sub(f)
+                                                              f.nudAfterDaysNumber.Value = 30
+                                                              f.txtLateChargeRate.Text = "1.5"
+                                                              f.btnAdd.PerformClick()
+                                                          End Sub),
+                   Closing(Of AR_CalculateLateCharges)())
+        Using db = co.Db()
+            Assert.Equal({"7001", "7002"}, db.AR_Invoices.Where(Function(i) i.InvoiceType = "LC").Select(Function(i) i.InvoiceNumber).OrderBy(Function(n) n).ToArray)
+        End Using
+        Assert.Equal(7003, Module_Invoice.GetNextInvoiceNumberToUseFromSetupDBTable())
+    End Sub
+
+    <Fact>
     Public Sub GLAccountMapping_SavesTheChosenAccountsById()
         co.Driving(Sub() co.Press(co.Main.rbtnGLPostingAccountNumbers),
                    Company.On(Of AR_GL_Accounts)(Sub(f)
