@@ -108,6 +108,27 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub SalesItems_Add_WithANumberAlreadyUsed_KeepsTheScreenOpen_AndSavesNothing()
+        Dim result As DialogResult = DialogResult.OK
+        co.Driving(Sub() co.Press(co.Main.rbtnSalesItems),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_SalesItemInformation)(Sub(f)
+                                                              f.txtSalesItemNumber.Text = "WIDGET"
+                                                              f.txtDescription.Text = "Red widget"
+                                                              f.txtUnitPrice.Text = "3"
+                                                              f.btnSave.PerformClick()
+                                                              result = f.DialogResult
+                                                              f.Close()
+                                                          End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Equal({"This Item  # is already used in the Sales Items table."}, co.Messages.ToArray)
+        Assert.Equal(DialogResult.None, result)
+        Using db = co.Db()
+            Assert.Equal("Blue widget", db.AR_SalesItems.Single(Function(x) x.SalesItemID = "WIDGET").Description)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SalesTaxes_Update_ChangesTheRate()
         co.Driving(Sub() co.Press(co.Main.rbtnSalesTaxes),
                    Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnUpdate.PerformClick()),
