@@ -218,6 +218,44 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub RecurringCharges_PercentDiscount_TakesThePercentOfTheTotal()
+        co.AddCustomer("C100", "Acme Corp")
+        Dim discount As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.rbtnRecurringCharges),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_RecurringCharges)(Sub(f)
+                                                          f.txtDescription.Text = "Monthly service"
+                                                          Company.Pick(f.cmbCustomerCode, "C100")
+                                                          Company.Type(f.fgRecChargesDetails, 1, 0, "2")
+                                                          Company.Type(f.fgRecChargesDetails, 1, 1, "SVC")
+                                                          ' The line menu's Create Discount.
+                                                          GetType(AR_RecurringCharges).GetMethod("AddDiscount_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                                                          Dim grid = f.fgRecChargesDetails
+                                                          Dim row = grid.Rows.Count - 1
+                                                          discount = grid.GetDataDisplay(row, 2) & " " & CDec(grid(row, 4)).ToString("0.00")
+                                                          f.Close()
+                                                      End Sub),
+                   Function(box)
+                       ' The discount's input box: "10%" typed and OK pressed.
+                       If TypeOf box Is AR_RecurringCharges OrElse TypeOf box Is AR_ActivitiesForm Then Return False
+                       Dim all As New List(Of Control)
+                       Dim walk As Action(Of Control) = Nothing
+                       walk = Sub(c)
+                                  all.Add(c)
+                                  For Each child As Control In c.Controls
+                                      walk(child)
+                                  Next
+                              End Sub
+                       walk(box)
+                       all.OfType(Of TextBox).Single().Text = "10%"
+                       Company.Later(box, all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK"))
+                       Return True
+                   End Function,
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Equal("Discounted Account @ 10% -8.00", discount)
+    End Sub
+
+    <Fact>
     Public Sub Invoices_Add_SavesTheLinesTaxAndCustomerBalance()
         Dim id = co.AddCustomer("C100", "Acme Corp")
         co.Driving(Sub() co.Press(co.Main.rbtnInvoices),
