@@ -87,6 +87,37 @@ Public Class JobTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Types Enter in the field; the keys it sends on are taken by the window's own message loop
+    ''' once the step is over, as a key the user types is.
+    ''' </summary>
+    Private Shared Sub PressEnter(ByVal f As Form, ByVal field As Control)
+        ' No window manager runs under Xvfb, so no window is active and keys sent to the active
+        ' window would go nowhere; the form is given the input focus as a window manager would.
+        Process.Start(New ProcessStartInfo("xdotool", "windowfocus " & f.Handle.ToInt64) With {.UseShellExecute = False}).WaitForExit()
+        field.Focus()
+        SendKeys.Send("{ENTER}")
+    End Sub
+
+    <Fact>
+    Public Sub CustomerCredit_Enter_MovesToTheNextFieldOnly()
+        co.AddCustomer("C100", "Acme Corp")
+        Dim landed As New List(Of String)
+        co.Driving(Sub() co.Press(co.Main.rbtnCustomerCredit),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_CustomerCreditInformation)(Sub(f) PressEnter(f, f.txtAmount)),
+                   Company.On(Of AR_CustomerCreditInformation)(Sub(f)
+                                                                   landed.Add(f.ActiveControl.Name)
+                                                                   PressEnter(f, f.cmbCustomerName)
+                                                               End Sub),
+                   Company.On(Of AR_CustomerCreditInformation)(Sub(f)
+                                                                   landed.Add(f.ActiveControl.Name)
+                                                                   f.Close()
+                                                               End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Equal({"cmbCreditTypes", "dpDate"}, landed.ToArray)
+    End Sub
+
     <Fact>
     Public Sub SalesItems_Add_SavesTheItemWithItsPrice()
         co.Driving(Sub() co.Press(co.Main.rbtnSalesItems),
