@@ -386,6 +386,20 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub Payments_Add_EnterInTheCustomerCode_MovesToTheCustomerName()
+        Dim landed As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.rbtnPayments),
+                   Company.On(Of AR_PaymentActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_AddPayment)(Sub(f) PressEnter(f, f.cmbCustomerCode)),
+                   Company.On(Of AR_AddPayment)(Sub(f)
+                                                    landed = f.ActiveControl.Name
+                                                    f.Close()
+                                                End Sub),
+                   Closing(Of AR_PaymentActivitiesForm)())
+        Assert.Equal("cmbCustomerName", landed)
+    End Sub
+
+    <Fact>
     Public Sub Statements_Print_ShowsEachCustomersOpenInvoices()
         Dim id = co.AddCustomer("C100", "Acme Corp")
         co.AddInvoice(id, "1001", Today, 80D)
@@ -625,5 +639,14 @@ Public Class JobTests
                                                         End Sub))
         Assert.Contains(title, text)
         Assert.Contains(row, text)
+    End Sub
+
+    <Fact>
+    Public Sub AgingReport_EnterInTheCustomerCode_MovesToTheCustomerName()
+        Dim landed As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.RibbonButton20),
+                   Company.On(Of AR_AgingReport)(Sub(f) PressEnter(f, f.cmbCustomerCode)),
+                   Closing(Of AR_AgingReport)(Sub(f) landed = f.ActiveControl.Name))
+        Assert.Equal("cmbCustomerName", landed)
     End Sub
 End Class
