@@ -87,6 +87,37 @@ Public Class JobTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Types Enter in the field; the keys it sends on are taken by the window's own message loop
+    ''' once the step is over, as a key the user types is.
+    ''' </summary>
+    Private Shared Sub PressEnter(ByVal f As Form, ByVal field As Control)
+        ' No window manager runs under Xvfb, so no window is active and keys sent to the active
+        ' window would go nowhere; the form is given the input focus as a window manager would.
+        Process.Start(New ProcessStartInfo("xdotool", "windowfocus " & f.Handle.ToInt64) With {.UseShellExecute = False}).WaitForExit()
+        field.Focus()
+        SendKeys.Send("{ENTER}")
+    End Sub
+
+    <Fact>
+    Public Sub CustomerCredit_Enter_MovesToTheNextFieldOnly()
+        co.AddCustomer("C100", "Acme Corp")
+        Dim landed As New List(Of String)
+        co.Driving(Sub() co.Press(co.Main.rbtnCustomerCredit),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_CustomerCreditInformation)(Sub(f) PressEnter(f, f.txtAmount)),
+                   Company.On(Of AR_CustomerCreditInformation)(Sub(f)
+                                                                   landed.Add(f.ActiveControl.Name)
+                                                                   PressEnter(f, f.cmbCustomerName)
+                                                               End Sub),
+                   Company.On(Of AR_CustomerCreditInformation)(Sub(f)
+                                                                   landed.Add(f.ActiveControl.Name)
+                                                                   f.Close()
+                                                               End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Equal({"cmbCreditTypes", "dpDate"}, landed.ToArray)
+    End Sub
+
     <Fact>
     Public Sub SalesItems_Add_SavesTheItemWithItsPrice()
         co.Driving(Sub() co.Press(co.Main.rbtnSalesItems),
@@ -104,6 +135,27 @@ Public Class JobTests
             Assert.Equal("Steel bolt", item.Description)
             Assert.Equal(1.25D, CDec(item.UnitPrice))
             Assert.True(item.Taxable)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalesItems_Add_WithANumberAlreadyUsed_KeepsTheScreenOpen_AndSavesNothing()
+        Dim result As DialogResult = DialogResult.OK
+        co.Driving(Sub() co.Press(co.Main.rbtnSalesItems),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_SalesItemInformation)(Sub(f)
+                                                              f.txtSalesItemNumber.Text = "WIDGET"
+                                                              f.txtDescription.Text = "Red widget"
+                                                              f.txtUnitPrice.Text = "3"
+                                                              f.btnSave.PerformClick()
+                                                              result = f.DialogResult
+                                                              f.Close()
+                                                          End Sub),
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Equal({"This Item  # is already used in the Sales Items table."}, co.Messages.ToArray)
+        Assert.Equal(DialogResult.None, result)
+        Using db = co.Db()
+            Assert.Equal("Blue widget", db.AR_SalesItems.Single(Function(x) x.SalesItemID = "WIDGET").Description)
         End Using
     End Sub
 
@@ -194,6 +246,44 @@ Public Class JobTests
             Assert.Equal({50D, 120D}, lines.Select(Function(l) CDec(l.Amount)).ToArray)
             Assert.Equal({"1", "1"}, lines.Select(Function(l) l.EntryType).ToArray)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecurringCharges_PercentDiscount_TakesThePercentOfTheTotal()
+        co.AddCustomer("C100", "Acme Corp")
+        Dim discount As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.rbtnRecurringCharges),
+                   Company.On(Of AR_ActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_RecurringCharges)(Sub(f)
+                                                          f.txtDescription.Text = "Monthly service"
+                                                          Company.Pick(f.cmbCustomerCode, "C100")
+                                                          Company.Type(f.fgRecChargesDetails, 1, 0, "2")
+                                                          Company.Type(f.fgRecChargesDetails, 1, 1, "SVC")
+                                                          ' The line menu's Create Discount.
+                                                          GetType(AR_RecurringCharges).GetMethod("AddDiscount_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Nothing)
+                                                          Dim grid = f.fgRecChargesDetails
+                                                          Dim row = grid.Rows.Count - 1
+                                                          discount = grid.GetDataDisplay(row, 2) & " " & CDec(grid(row, 4)).ToString("0.00")
+                                                          f.Close()
+                                                      End Sub),
+                   Function(box)
+                       ' The discount's input box: "10%" typed and OK pressed.
+                       If TypeOf box Is AR_RecurringCharges OrElse TypeOf box Is AR_ActivitiesForm Then Return False
+                       Dim all As New List(Of Control)
+                       Dim walk As Action(Of Control) = Nothing
+                       walk = Sub(c)
+                                  all.Add(c)
+                                  For Each child As Control In c.Controls
+                                      walk(child)
+                                  Next
+                              End Sub
+                       walk(box)
+                       all.OfType(Of TextBox).Single().Text = "10%"
+                       Company.Later(box, all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK"))
+                       Return True
+                   End Function,
+                   Closing(Of AR_ActivitiesForm)())
+        Assert.Equal("Discounted Account @ 10% -8.00", discount)
     End Sub
 
     <Fact>
@@ -296,6 +386,20 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub Payments_Add_EnterInTheCustomerCode_MovesToTheCustomerName()
+        Dim landed As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.rbtnPayments),
+                   Company.On(Of AR_PaymentActivitiesForm)(Sub(f) f.btnAdd.PerformClick()),
+                   Company.On(Of AR_AddPayment)(Sub(f) PressEnter(f, f.cmbCustomerCode)),
+                   Company.On(Of AR_AddPayment)(Sub(f)
+                                                    landed = f.ActiveControl.Name
+                                                    f.Close()
+                                                End Sub),
+                   Closing(Of AR_PaymentActivitiesForm)())
+        Assert.Equal("cmbCustomerName", landed)
+    End Sub
+
+    <Fact>
     Public Sub Statements_Print_ShowsEachCustomersOpenInvoices()
         Dim id = co.AddCustomer("C100", "Acme Corp")
         co.AddInvoice(id, "1001", Today, 80D)
@@ -360,6 +464,26 @@ Public Class JobTests
             Assert.Equal(3D, CDec(charge.TotalAmount))
             Assert.Equal(203D, CDec(db.AR_Customers.Single().CurrentBalance))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub LateCharges_WithAutomaticNumbering_NumberTheChargesOneAfterAnother()
+        Dim id = co.AddCustomer("C100", "Acme Corp")
+        co.AddInvoice(id, "1001", Today.AddDays(-60), 200D)
+        co.AddInvoice(id, "1002", Today.AddDays(-50), 100D)
+        Module_Invoice.SaveNextInvoiceNumberToUse(7001)
+        Utility.g_blnUseAutoInvoiceNumbering_Setup = True
+        co.Driving(Sub() co.Press(co.Main.rbtnCalculateLateCharges),
+                   Company.On(Of AR_CalculateLateCharges)(Sub(f)
+                                                              f.nudAfterDaysNumber.Value = 30
+                                                              f.txtLateChargeRate.Text = "1.5"
+                                                              f.btnAdd.PerformClick()
+                                                          End Sub),
+                   Closing(Of AR_CalculateLateCharges)())
+        Using db = co.Db()
+            Assert.Equal({"7001", "7002"}, db.AR_Invoices.Where(Function(i) i.InvoiceType = "LC").Select(Function(i) i.InvoiceNumber).OrderBy(Function(n) n).ToArray)
+        End Using
+        Assert.Equal(7003, Module_Invoice.GetNextInvoiceNumberToUseFromSetupDBTable())
     End Sub
 
     <Fact>
@@ -515,5 +639,14 @@ Public Class JobTests
                                                         End Sub))
         Assert.Contains(title, text)
         Assert.Contains(row, text)
+    End Sub
+
+    <Fact>
+    Public Sub AgingReport_EnterInTheCustomerCode_MovesToTheCustomerName()
+        Dim landed As String = Nothing
+        co.Driving(Sub() co.Press(co.Main.RibbonButton20),
+                   Company.On(Of AR_AgingReport)(Sub(f) PressEnter(f, f.cmbCustomerCode)),
+                   Closing(Of AR_AgingReport)(Sub(f) landed = f.ActiveControl.Name))
+        Assert.Equal("cmbCustomerName", landed)
     End Sub
 End Class
