@@ -136,6 +136,51 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void FixedAssets_TheLastMonthOfDepreciationPosts()
+        {
+            // 1000 less a residual of 100 over 18 months is 50 a month; 850 is depreciated, so one
+            // month of 50 is left.
+            frmAddNewGLFixedAsset asset = null;
+            GLCompany.Answering(() => asset = new frmAddNewGLFixedAsset(0));
+            GLCompany.Field<C1TextBox>(asset, "txtAssetId").Text = "103";
+            GLCompany.Field<C1TextBox>(asset, "txtNameOfFixedAsset").Text = "Copier";
+            GLCompany.Field<C1DateEdit>(asset, "dateOfPurchased").Value = new DateTime(2025, 1, 1);
+            GLCompany.Field<C1TextBox>(asset, "txtBookValue").Text = "1000";
+            GLCompany.Field<C1TextBox>(asset, "txtNumberOfMonthsDepreciate").Text = "18";
+            GLCompany.Field<C1Combo>(asset, "cmbDepreciationContraAccount").Text = "1010";
+            GLCompany.Field<C1Combo>(asset, "cmbDepreciationExpenseAccount").Text = "7510";
+            GLCompany.Field<C1TextBox>(asset, "txtResidualValue").Text = "100";
+            GLCompany.Call(asset, "btnCalculate_Click", null, EventArgs.Empty);
+            Assert.Equal(50f.ToString("F"), GLCompany.Field<C1TextBox>(asset, "txtMonthlyDepreciation").Text);
+            GLCompany.Field<C1TextBox>(asset, "txtAccumulatedDepreciation").Text = "850";
+            GLCompany.Field<C1DateEdit>(asset, "dateLastPosted").Value = new DateTime(2026, 5, 31);
+            GLCompany.Answering(() => GLCompany.Call(asset, "btnOk_Click", null, EventArgs.Empty));
+
+            frmPostFixedAssetDepreciationToGL post = null;
+            GLCompany.Answering(() => post = new frmPostFixedAssetDepreciationToGL());
+            GLCompany.Field<C1DateEdit>(post, "dateToPost").Value = new DateTime(2026, 6, 30);
+            GLCompany.Field<C1Combo>(post, "cmbNumOfDays").Text = "30";
+            GLCompany.Answering(() => GLCompany.Call(post, "cmbNumOfDays_SelectionChangeCommitted", null, EventArgs.Empty));
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(post, "grdPost");
+            grid.SetCellCheck(Row(grid, "AssetName", "Copier"), 0, CheckEnum.Checked);
+            GLCompany.Answering(() => GLCompany.Call(post, "btnPost_Click", null, EventArgs.Empty));
+
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Assets copier = db.GL_Assets.Single(a => a.AssetID == "103");
+                GL_Ledger ledger = db.GL_Ledger.SingleOrDefault(l => l.VendorItemDesc == "Copier");
+                var lines = ledger == null ? new System.Collections.Generic.List<GL_LedgerDetails>() : db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id).ToList();
+                decimal accumulated = copier.AccumDepreciation.Value;
+                db.GL_LedgerDetails.DeleteAllOnSubmit(lines);
+                if (ledger != null) db.GL_Ledger.DeleteOnSubmit(ledger);
+                db.GL_Assets.DeleteOnSubmit(copier);
+                db.SubmitChanges();
+                Assert.Equal(900m, accumulated);
+                Assert.Equal(new[] { 50m, 50m }, lines.Select(d => d.Amount.Value));
+            }
+        }
+
+        [Fact]
         public void RecurringEntries_PostsTheCheckedEntryToTheLedger()
         {
             // The entry is stored as its add screen would store it (that screen's texts are hidden).

@@ -187,7 +187,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // fully depreciated test in postFixedAssetEntries therefore sees the total after
                 // this month is added. For example, a book value of 1000, a residual of 100, an
                 // accumulation of 850 and a monthly amount of 50 give 900 + 100 = 1000, so that
-                // entry is rejected.
+                // last month still posts.
                 toPostAsset.accumDepreciation += toPostAsset.monthlyDepreciation;
                 // The ledger entry date is taken from this value later, so this assignment must
                 // happen before createGLLedgerEntry is called. The text is parsed with the current
@@ -305,7 +305,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                     GLAssetsTable glAssetEntry = createFixedAssetEntry(i);
 
                     // Accumulated amount cannot be greater than depreciable amount
-                    if ( (glAssetEntry.accumDepreciation + glAssetEntry.residualValue) >= glAssetEntry.bookValue)
+                    if ( (glAssetEntry.accumDepreciation + glAssetEntry.residualValue) > glAssetEntry.bookValue)
                     {
                         MessageBox.Show("Fixed Asset " + glAssetEntry.assetName + " depreciation expired! " + Environment.NewLine +
                                         "Already fully depreciated!", "Invalid Posting Entry", MessageBoxButtons.OK, MessageBoxIcon.Warning);
