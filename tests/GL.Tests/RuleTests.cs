@@ -103,6 +103,35 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void TwelveMonthStatement_PrintsTheAmountsOfAnInactiveAccountWithEntries()
+        {
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_ChartOfAccounts.Single(c => c.AccountNumber == 7510).AccountActive = false;
+                db.SubmitChanges();
+            }
+            try
+            {
+                frmReportPL12MonthNew report = new frmReportPL12MonthNew();
+                GLCompany.Call(report, "initData");
+                ReportOptions options = new ReportOptions { endDate = new DateTime(2026, 6, 30), optionsChosen = "Screen Preview" };
+                GLCompany.Call(report, "getAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPL12MonthTable>)GLCompany.Call(report, "buildDataForPL12MonthReport", options);
+
+                Assert.Equal(400m.ToString("C"), rows.Single(r => r.accountName != null && r.accountName.Trim() == "Rent").month12AmountStr);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_ChartOfAccounts.Single(c => c.AccountNumber == 7510).AccountActive = true;
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void AccountActivity_ReadsOnlyTheOneAccountNamed()
         {
             var rows = new GLController().populateAccountActivityTable(new ReportOptions

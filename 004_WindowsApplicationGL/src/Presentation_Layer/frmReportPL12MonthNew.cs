@@ -1274,9 +1274,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 accountBuilder.accountNumber = accounts[index].accountNumber;
                 accountBuilder.accountName = "    " + GetFirstChars(accounts[index].accountName);                
                 accountBuilder.consolidateThru = accounts[index].accountConsolidateThru;
-                // Active accounts get "X5" and inactive ones "X6". formatDataToDisplayInReport
-                // uses "X6" to select the month totals fields.
-                accountBuilder.accountType = accounts[index].accountActive ? "X5" : "X6";
+                // Active accounts get "X5" and inactive ones "X7"; "X6" is kept for the totals row,
+                // whose month totals fields formatDataToDisplayInReport prints.
+                accountBuilder.accountType = accounts[index].accountActive ? "X5" : "X7";
                 if (accountBuilder.consolidateThru == NumberConstants.ZERO_FLOAT)
                 {
                     index++;
