@@ -167,6 +167,20 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void LedgerJournal_WithAJournalNameNotOnFile_SaysSoAndPrintsNothing()
+        {
+            frmLedgerJournalReportOptionsNew options = null;
+            GLCompany.Answering(() => options = new frmLedgerJournalReportOptionsNew());
+            SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
+            GLCompany.Field<C1Combo>(options, "cmbJournal").Text = "No Such Journal";
+
+            List<string> messages = Messages(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+
+            Assert.Equal("The journal code entered does not exist!", messages.Single());
+            options.Dispose();
+        }
+
+        [Fact]
         public void QuickDebit_SavesTheDebitToItsAccountPaidFromTheCashAccount()
         {
             frmGLEntries entries = null;

@@ -252,7 +252,7 @@ namespace WindowsApplication_GL.Presentation_Layer
                 return true;
 
             JournalTable result = journals.Find(i => i.journalName == journalEntry);
-            if (null == journalEntry) // JournalEntry not found
+            if (null == result) // JournalEntry not found
                 return false;
             return true; // JournalEntry found
         }
