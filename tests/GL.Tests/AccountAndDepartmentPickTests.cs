@@ -157,6 +157,26 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void BalanceSheet_PrintsTheEntriesWithNoDepartmentForNoDepartmentAndTheDepartmentsForAllDepartments()
+        {
+            BookTo("June rent", "20");
+            var printed = new List<string>();
+            foreach (string pick in new[] { "NO DEPARTMENT", "ALL DEPARTMENTS" })
+            {
+                frmBalanceSheetReportOptionsNew options = null;
+                GLCompany.Answering(() => options = new frmBalanceSheetReportOptionsNew());
+                GLCompany.Field<C1DateEdit>(options, "dateAsOf").Value = new DateTime(2026, 6, 30);
+                Pick<MainDepartmentsTable>(GLCompany.Field<C1Combo>(options, "cmbDept"), d => d.departmentName == pick);
+                printed.Add(company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty)));
+                options.Dispose();
+            }
+
+            Assert.Contains(Amount(1000m), printed[0]);
+            Assert.DoesNotContain(Amount(400m), printed[0]);
+            Assert.Contains(Amount(400m), printed[1]);
+        }
+
+        [Fact]
         public void YearEndClose_CarriesTheYearsIncomeToTheEquityAccountPickedInTheGrid()
         {
             frmYearEndCloseOut close = null;

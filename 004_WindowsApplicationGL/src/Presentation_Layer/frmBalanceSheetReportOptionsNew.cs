@@ -96,13 +96,13 @@ namespace WindowsApplication_GL.Presentation_Layer
             mdt = new MainDepartmentsTable();
             // The IDs "-1" and "-2" match the idDept values btnOk_Click assigns for these two
             // names.
-            mdt.departmentID = "-1";
+            mdt.departmentID = "-2";
             mdt.departmentName = "ALL DEPARTMENTS";
             depts.Insert(1, mdt);
 
             //add one element for no department
             mdt = new MainDepartmentsTable();
-            mdt.departmentID = "-2";
+            mdt.departmentID = "-1";
             mdt.departmentName = "NO DEPARTMENT";
             depts.Insert(2, mdt);
 
@@ -388,7 +388,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 
                 // Maps the selection to idDept: blank or "Ignore Department" gives 0, NO
-                // DEPARTMENT gives -2, ALL DEPARTMENTS gives -1. Anything else takes the matching
+                // DEPARTMENT gives -1, ALL DEPARTMENTS gives -2. Anything else takes the matching
                 // row's id. If no row matches, idDept is left at its default.
                 if (this.cmbDept.Text.Equals("Ignore Department") || this.cmbDept.Text.Equals(""))
                 {
@@ -396,11 +396,11 @@ namespace WindowsApplication_GL.Presentation_Layer
                 }
                 else if (this.cmbDept.Text == "NO DEPARTMENT")
                 {
-                    ro.idDept = -2;
+                    ro.idDept = -1;
                 }
                 else if (this.cmbDept.Text.Equals("ALL DEPARTMENTS"))
                 {
-                    ro.idDept = -1;
+                    ro.idDept = -2;
                 }
                 else
                 {
