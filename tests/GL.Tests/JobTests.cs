@@ -212,5 +212,44 @@ namespace GL.Tests
                 }
             }
         }
+
+        [Fact]
+        public void BudgetComparativeStatement_ForNoDepartmentPrintsTheEntriesWithNoDepartment()
+        {
+            // The June rent (400.00) is booked to department 20; the cash sale (1,000.00) has none.
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "20", DepartmentName = "Service" });
+                db.SubmitChanges();
+                long dept = db.Main_Departments.Single(d => d.DepartmentID == "20").Id;
+                long rent = db.GL_Ledger.Single(l => l.VendorItemDesc == "June rent").Id;
+                foreach (GL_LedgerDetails line in db.GL_LedgerDetails.Where(d => d.IdLedger == rent))
+                    line.IdDepartment = dept;
+                db.SubmitChanges();
+            }
+            try
+            {
+                frmBudgetComparativeReportOptionsNew options = null;
+                GLCompany.Answering(() => options = new frmBudgetComparativeReportOptionsNew());
+                GLCompany.SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
+                GLCompany.Pick<MainDepartmentsTable>(GLCompany.Field<C1Combo>(options, "cmbDept"), d => d.departmentName == "No Department");
+
+                string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+
+                Assert.Matches(@"Sales +1,000\.00", text);
+                Assert.DoesNotContain("Rent", text);
+                options.Dispose();
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    foreach (GL_LedgerDetails line in db.GL_LedgerDetails.Where(d => d.IdDepartment != 0))
+                        line.IdDepartment = 0;
+                    db.Main_Departments.DeleteAllOnSubmit(db.Main_Departments);
+                    db.SubmitChanges();
+                }
+            }
+        }
     }
 }

@@ -75,7 +75,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             depts = deptSpecialCase(depts);
 
             // Fixed rows at the top: index 0 is blank, 1 is ALL and 2 is NOD. btnOk_Click maps
-            // blank and ALL to idDept 0 and NOD to -2. SelectedIndex 0 below starts on the blank
+            // blank and ALL to idDept 0 and NOD to -1. SelectedIndex 0 below starts on the blank
             // row.
             deptObj = new MainDepartmentsTable();
             deptObj.departmentID = "";
@@ -655,7 +655,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
             userOptions.reportName = "Income Statement";
 
-            // Department filter codes sent to the report: 0 means all departments and -2 means no
+            // Department filter codes sent to the report: 0 means all departments and -1 means no
             // department. Any other match sends that department's id.
             if ( cmbDept.Text.Equals( "ALL" )
                 || cmbDept.Text.Equals( string.Empty) )
@@ -666,7 +666,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             else if (cmbDept.Text == "NOD")
             {
                 // No Department
-                userOptions.idDept = -2;
+                userOptions.idDept = -1;
             }
             else if ( cmbDept.Text.Equals( "NoDept" ) )
             {
