@@ -69,6 +69,49 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void ComparativeStatement_ForJune_ShowsJunesGrossProfitAndOperatingIncomeInTheCurrentPeriod()
+        {
+            // Cost of goods of 300 and interest income of 50 in May 2026; June has the sale of
+            // 1,000 and the rent of 400. For June the gross profit is 1,000 and the operating
+            // income 600: May's cost of goods belongs only to the year to date.
+            using (MyDatabaseContext db = company.Db())
+            {
+                GLCompany.PostEntry(db, new DateTime(2026, 5, 10), "May goods", 5010, 1010, 300m);
+                GLCompany.PostEntry(db, new DateTime(2026, 5, 10), "May interest", 1010, 7910, 50m);
+            }
+            try
+            {
+                frmReportPLComparative report = new frmReportPLComparative();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                // The year-to-date ranges the rows are read over are the report's own period dates.
+                var dates = (List<DateTime>)GLCompany.Call(report, "setPeriodDates", options);
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, dates);
+                options.YtdStartDate = dates[4];
+                options.priorYtdStartDate = dates[6];
+                options.priorYtdEndDate = dates[7];
+                GLCompany.Call(report, "getAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+
+                Assert.Equal(GLCompany.Call(report, "formatAmount", 1000m), rows.Single(r => r.accountType == "T").currPeriodAmtStr);
+                Assert.Equal(GLCompany.Call(report, "formatAmount", 600m), rows.Single(r => r.accountType == "O").currPeriodAmtStr);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => l.VendorItemDesc == "May goods" || l.VendorItemDesc == "May interest").ToList())
+                    {
+                        db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                        db.GL_Ledger.DeleteOnSubmit(ledger);
+                    }
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void IncomeStatement_FromMidMonth_CountsTheMonthsEarlierInventoryInTheBeginningInventory()
         {
             // Inventory (type 8) bought on 5 June 2026; the statement runs from 15 to 30 June with

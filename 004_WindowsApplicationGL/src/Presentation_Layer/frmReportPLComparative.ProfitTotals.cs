@@ -20,7 +20,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             grossProfit.accountName = constantsRes.prefTotal + " " + glSetUp.PLSGrossProfit;
             // "T" marks this row apart from the net operating income row, which uses "O".
             grossProfit.accountType = "T";
-            grossProfit.currPeriodAmtStr = formatAmount(salesOrIncome.Sum(x => x.ytdAmt) - costOfSales.Sum(x => x.ytdAmt));
+            grossProfit.currPeriodAmtStr = formatAmount(salesOrIncome.Sum(x => x.currPeriodAmt) - costOfSales.Sum(x => x.currPeriodAmt));
             grossProfit.priorYearCurrAmtStr = formatAmount(salesOrIncome.Sum(x => x.priorYearCurrAmt) - costOfSales.Sum(x => x.priorYearCurrAmt));
             grossProfit.currDiffAmtStr = formatAmount(salesOrIncome.Sum(x => x.currDiff) - costOfSales.Sum(x => x.currDiff));
             // Percentages are subtracted directly rather than recomputed from amounts. For
@@ -55,7 +55,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             netOperatingIncome.accountType = "O";
             // With sales of 1000, cost of sales of 600 and operating expenses of 250, this column
             // shows 150.
-            netOperatingIncome.currPeriodAmtStr = formatAmount(salesOrIncome.Sum(x => x.ytdAmt) - costOfSales.Sum(x => x.ytdAmt) - operatingExpense.Sum(x => x.ytdAmt));
+            netOperatingIncome.currPeriodAmtStr = formatAmount(salesOrIncome.Sum(x => x.currPeriodAmt) - costOfSales.Sum(x => x.currPeriodAmt) - operatingExpense.Sum(x => x.currPeriodAmt));
             netOperatingIncome.priorYearCurrAmtStr = formatAmount(salesOrIncome.Sum(x => x.priorYearCurrAmt) - costOfSales.Sum(x => x.priorYearCurrAmt) - operatingExpense.Sum(x => x.priorYearCurrAmt));
             netOperatingIncome.currDiffAmtStr = formatAmount(salesOrIncome.Sum(x => x.currDiff) - costOfSales.Sum(x => x.currDiff) - operatingExpense.Sum(x => x.currDiff));
             netOperatingIncome.ytdAmtStr = formatAmount(salesOrIncome.Sum(x => x.ytdAmt) - costOfSales.Sum(x => x.ytdAmt) - operatingExpense.Sum(x => x.ytdAmt));
