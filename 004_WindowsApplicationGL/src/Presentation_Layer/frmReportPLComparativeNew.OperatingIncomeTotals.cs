@@ -50,27 +50,26 @@ namespace WindowsApplication_GL.Presentation_Layer
                 costOfSales.Sum(v => v.priorYtdDiffAmt) -
                 operatingExpense.Sum(v => v.priorYtdDiffAmt)));
             // Percentages are only produced when credit-first is the default. In every other case
-            // the PerStr fields are left null. Each percentage is formed from the same net amount
-            // as its matching amount column, and the current-period difference columns get no
-            // percentage at all.
+            // the PerStr fields are left null. Each section's percentage is netted like its amount,
+            // and the current-period difference columns get no percentage at all.
             if(glSetUp.creditFirstByDefault)
             {
                 report.currPeriodPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.currPeriodAmt) -
-                    costOfSales.Sum(v => v.currPeriodAmt) -
-                    operatingExpense.Sum(v => v.currPeriodAmt)));
+                    ((salesOrIncome.Sum(v => v.currPeriodPer) -
+                    costOfSales.Sum(v => v.currPeriodPer) -
+                    operatingExpense.Sum(v => v.currPeriodPer)));
                 report.priorYearCurrPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.priorYearCurrAmt) -
-                    costOfSales.Sum(v => v.priorYearCurrAmt) -
-                    operatingExpense.Sum(v => v.priorYearCurrAmt)));
+                    ((salesOrIncome.Sum(v => v.priorYearCurrPer) -
+                    costOfSales.Sum(v => v.priorYearCurrPer) -
+                    operatingExpense.Sum(v => v.priorYearCurrPer)));
                 report.ytdPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.ytdAmt) -
-                    costOfSales.Sum(v => v.ytdAmt) -
-                    operatingExpense.Sum(v => v.ytdAmt)));
+                    ((salesOrIncome.Sum(v => v.ytdPer) -
+                    costOfSales.Sum(v => v.ytdPer) -
+                    operatingExpense.Sum(v => v.ytdPer)));
                 report.priorYtdPerStr = formatPercentage
-                    ((salesOrIncome.Sum(v => v.priorYtdAmt) -
-                    costOfSales.Sum(v => v.priorYtdAmt) -
-                    operatingExpense.Sum(v => v.priorYtdAmt)));
+                    ((salesOrIncome.Sum(v => v.priorYtdPer) -
+                    costOfSales.Sum(v => v.priorYtdPer) -
+                    operatingExpense.Sum(v => v.priorYtdPer)));
             }
 
             return report;
