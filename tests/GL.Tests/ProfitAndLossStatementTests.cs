@@ -148,6 +148,40 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void NewComparativeStatement_ForNonDepartmental_AddsNoOtherAccountsOpeningBalance()
+        {
+            // A company with a department and an opening balance of 2,500 on Petty Cash for 2026;
+            // the Non Departmental statement for June lists Rent with June's rent of 400.
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "10", DepartmentName = "Sales" });
+                db.GL_Master.InsertOnSubmit(new GL_Master { IdChartOfAccounts = company.AccountId(1020), IdDepartment = 0, BeginningYear = 2026, OpeningBalance = 2500m });
+                db.SubmitChanges();
+            }
+            try
+            {
+                frmReportPLComparativeNew report = new frmReportPLComparativeNew();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = -1, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
+                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+
+                Assert.Equal(400m, rows.Single(r => r.accountName == "^ Rent").currPeriodAmt);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Master.DeleteAllOnSubmit(db.GL_Master.Where(m => m.IdChartOfAccounts == company.AccountId(1020)));
+                    db.Main_Departments.DeleteAllOnSubmit(db.Main_Departments);
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void IncomeStatement_FromMidMonth_CountsTheMonthsEarlierInventoryInTheBeginningInventory()
         {
             // Inventory (type 8) bought on 5 June 2026; the statement runs from 15 to 30 June with

@@ -11,16 +11,16 @@ namespace WindowsApplication_GL.Presentation_Layer
         #region Methods
         /// <summary>
         /// An idDept of 0 sums every department row for the account and year. An idDept of -1 sums
-        /// rows with idDept at or below zero, and -2 sums rows at or above zero; neither of these
-        /// filters on idCoa. Any other value reads the single matching row.
+        /// the account's rows with idDept at or below zero, and -2 its rows at or above zero. Any
+        /// other value reads the single matching row.
         /// </summary>
         decimal getOpeningBalancesFromMaster(long idCoa, int year, long idDept)
         {
             GLMasterTable entry = null;
             decimal openingBalance = 0.0M;
             if (idDept == 0) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idChartOfAccounts == idCoa).Sum(m => m.openingBalance);
-            else if (idDept == -1) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idDepartment <= 0).Sum(m => m.openingBalance);
-            else if (idDept == -2) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idDepartment >= 0).Sum(m => m.openingBalance);
+            else if (idDept == -1) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idChartOfAccounts == idCoa && m.idDepartment <= 0).Sum(m => m.openingBalance);
+            else if (idDept == -2) openingBalance = masterEntries.FindAll(m => m.beginningYear == year && m.idChartOfAccounts == idCoa && m.idDepartment >= 0).Sum(m => m.openingBalance);
             else entry = masterEntries.Find(m => m.beginningYear == year && m.idChartOfAccounts == idCoa && m.idDepartment == idDept);
             // The entry is assigned only in the single-department branch. When no row matches, the
             // result stays 0.
