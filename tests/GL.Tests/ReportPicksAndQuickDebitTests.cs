@@ -221,5 +221,33 @@ namespace GL.Tests
             GLCompany.Answering(() => quick.Close());
             entries.Dispose();
         }
+
+        [Fact]
+        public void QuickDebit_ARowWhoseAccountWasClearedIsRefusedWithTheScreensMessage()
+        {
+            frmGLEntries entries = null;
+            GLCompany.Answering(() => { entries = new frmGLEntries(); entries.Show(); });
+            GLCompany.Answering(() => GLCompany.Call(entries, "btnQuickDebit_Click", null, EventArgs.Empty));
+            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
+            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
+            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
+            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = new DateTime(2026, 7, 6);
+            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
+
+            // An account number the chart lacks: the offer to add it is turned down and the cell is
+            // cleared, so the row has an item number and an amount but no account.
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(quick, "grdDebit");
+            Type(grid, 1, "checkNo", "1");
+            GLCompany.Answering(() => Type(grid, 1, "accountNumber", "7515"));
+            Type(grid, 1, "amount", "180");
+            Assert.Equal("", grid[1, "accountNumber"]);
+
+            List<string> messages = Messages(() => GLCompany.Call(quick, "btnSave_Click", null, EventArgs.Empty));
+            Assert.StartsWith("Account Number cannot be empty", messages.Single());
+            using (MyDatabaseContext db = company.Db())
+                Assert.DoesNotContain(db.GL_Ledger, l => l.EntryDate == new DateTime(2026, 7, 6));
+            GLCompany.Answering(() => quick.Close());
+            entries.Dispose();
+        }
     }
 }

@@ -44,8 +44,8 @@ namespace WindowsApplication_GL.Presentation_Layer {
         private bool isGridCellsInputInvalid( C1FlexGrid grd ) {
             // Row 0 is skipped, as is the last row of the grid.
             for ( Int32 i = 1; i < grd.Rows.Count - 1; i++ ) {
-                // Only rows with a value in column 1 are checked for account and department.
-                if ( ( string ) grd.GetData( i, 1 ) != "" ) {
+                // Rows with a value in column 0, the rows GetInfoFromGrd saves, are checked.
+                if ( ( string ) grd.GetData( i, 0 ) != "" ) {
                     if ( grd.GetData( i, 3 ) == null ) {
                         MessageBox.Show( "Account Number cannot be empty. \n" +
                             "Please select a number from the dropdown list.",
