@@ -87,5 +87,17 @@ namespace GL.Tests
                 Assert.Equal(entries, db.GL_Ledger.Count());
             entry.Dispose();
         }
+
+        [Fact]
+        public void GLEntries_TheEntryScreenClosesWhenTheEntriesListIsNoLongerOpen()
+        {
+            frmAddNewGLEntries entry = null;
+            GLCompany.Answering(() => { entry = new frmAddNewGLEntries(0); entry.Show(); });
+            Assert.Null(System.Windows.Forms.Application.OpenForms["frmGLEntries"]);
+
+            GLCompany.Answering(() => entry.Close());
+
+            Assert.True(entry.IsDisposed);
+        }
     }
 }

@@ -11,7 +11,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] private void formClosed()
         {
             cmbAccountCurrentPosition = 0;
-            if ((Application.OpenForms["frmGLEntries"] as
+            if (Application.OpenForms["frmGLEntries"] != null && (Application.OpenForms["frmGLEntries"] as
                 frmGLEntries).searchWindow())
             {
                 (Application.OpenForms["frmGLEntries"] as
