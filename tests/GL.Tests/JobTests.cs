@@ -145,6 +145,49 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void Journals_AnEditThatTakesTheIdOfAnotherJournalIsRefused()
+        {
+            long id;
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_Journal.InsertOnSubmit(new GL_Journal { JournalID = "21", JournalName = "Receipts Journal" });
+                GL_Journal edited = new GL_Journal { JournalID = "22", JournalName = "Payments Journal" };
+                db.GL_Journal.InsertOnSubmit(edited);
+                db.SubmitChanges();
+                id = edited.Id;
+            }
+            try
+            {
+                frmAddNewGLJournal edit = new frmAddNewGLJournal(id);
+                GLCompany.Field<C1TextBox>(edit, "txtJournalID").Text = "21";
+
+                GLCompany.Answering(() => GLCompany.Call(edit, "btnOk_Click", null, EventArgs.Empty));
+
+                using (MyDatabaseContext db = company.Db())
+                {
+                    Assert.Single(db.GL_Journal, j => j.JournalID == "21");
+                    Assert.Equal("22", db.GL_Journal.Single(j => j.Id == id).JournalID);
+                }
+
+                // Its own ID is kept while the name is changed.
+                GLCompany.Field<C1TextBox>(edit, "txtJournalID").Text = "22";
+                GLCompany.Field<C1TextBox>(edit, "txtJournalName").Text = "Payments Journal 2";
+                GLCompany.Answering(() => GLCompany.Call(edit, "btnOk_Click", null, EventArgs.Empty));
+                using (MyDatabaseContext db = company.Db())
+                    Assert.Equal("Payments Journal 2", db.GL_Journal.Single(j => j.Id == id).JournalName);
+                edit.Dispose();
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Journal.DeleteAllOnSubmit(db.GL_Journal.Where(j => j.JournalID == "21" || j.Id == id));
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void TrialBalance_ShowsTheBalanceOfEachAccountAndPrintsIt()
         {
             frmReportTrialBalanceNew report = new frmReportTrialBalanceNew();

@@ -163,10 +163,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 else
                     if (idAlreadyExists())
                     {
-                        // In update mode a match is accepted without checking which row it belongs
-                        // to. This keeps the journal's own unchanged ID from blocking its save,
-                        // but it also lets an edited ID collide with another journal.
-                        if (idJournal > 0)
+                        // In update mode the journal's own unchanged ID is accepted, so it does not
+                        // block its save; an ID another journal has is refused.
+                        if (idJournal > 0 && new GLController().populateJournal(idJournal).journalID == txtJournalID.Text)
                             return false;
                         else
                         {
