@@ -188,7 +188,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		else if (grd.Name == SeedData.eHJNYN113(32261)) led.credit = true;
 		if (led.idAccount != 0) 
 		{
-		if (grd[r,SeedData.eHJNYN113(32283)] != string.Empty || grd[r,SeedData.eHJNYN113(32307)] != string.Empty) ledgerDetails.Add(led);
+		if (Convert.ToString(grd[r,SeedData.eHJNYN113(32283)]) != string.Empty || Convert.ToString(grd[r,SeedData.eHJNYN113(32307)]) != string.Empty) ledgerDetails.Add(led);
 		else
 		{
 		if(led.id!=0) glc.deleteGLLedgerDetailsById(led.id);
