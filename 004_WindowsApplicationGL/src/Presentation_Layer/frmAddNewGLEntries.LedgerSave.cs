@@ -329,9 +329,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 		glc.updateLedger(ledger);
 		List<LedgerDetailsTable> ledgerDetailsToUpdate = ledgerDetails.FindAll(l => l.id > 0);
 		List<LedgerDetailsTable> ledgerDetailsToSave = ledgerDetails.FindAll(l => l.id == 0);
-		// Old lines whose id is not among the updated ones are deleted. This only runs when at
-		// least one line keeps its id, so if every line is new the old ones stay.
-		if (ledgerDetailsToUpdate.Count > 0)
+		// Old lines whose id is not among the updated ones are deleted, also when every line is new.
+		if (ledgerDetailsToUpdate.Count > 0 || oldLedgdetails.Count > 0)
 		{
 		List<LedgerDetailsTable> ledgerDetailsToDelete = oldLedgdetails.Where(o => !ledgerDetailsToUpdate.Any(p => p.id == o.id)).ToList();
 		
