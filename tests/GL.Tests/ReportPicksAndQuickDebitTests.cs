@@ -249,5 +249,34 @@ namespace GL.Tests
             GLCompany.Answering(() => quick.Close());
             entries.Dispose();
         }
+
+        [Fact]
+        public void QuickDebit_ARowWhoseAmountTheVendorClearedIsRefusedWithTheScreensMessage()
+        {
+            frmGLEntries entries = null;
+            GLCompany.Answering(() => { entries = new frmGLEntries(); entries.Show(); });
+            GLCompany.Answering(() => GLCompany.Call(entries, "btnQuickDebit_Click", null, EventArgs.Empty));
+            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
+            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
+            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
+            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = new DateTime(2026, 7, 7);
+            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
+
+            // ACME has no default account, so picking it clears the row's account and amount; the
+            // account is then typed and the amount forgotten.
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(quick, "grdDebit");
+            Type(grid, 1, "checkNo", "1");
+            Type(grid, 1, "vendorID", "ACME");
+            Type(grid, 1, "accountNumber", "7510");
+            Type(grid, 1, "dept", "10");
+            Assert.Equal("", grid[1, "amount"]);
+
+            List<string> messages = Messages(() => GLCompany.Call(quick, "btnSave_Click", null, EventArgs.Empty));
+            Assert.StartsWith("Amount cannot be empty", messages.Single());
+            using (MyDatabaseContext db = company.Db())
+                Assert.DoesNotContain(db.GL_Ledger, l => l.EntryDate == new DateTime(2026, 7, 7));
+            GLCompany.Answering(() => quick.Close());
+            entries.Dispose();
+        }
     }
 }

@@ -71,7 +71,7 @@ namespace WindowsApplication_GL.Presentation_Layer {
                 // Column 0 decides here whether a row is in use, which is the same test
                 // GetInfoFromGrd uses.
                 if ( ( string ) grd.GetData( i, 0 ) != "" ) {
-                    if ( grd[ i, 4 ] == null ) {
+                    if ( grd[ i, 4 ] == null || grd[ i, 4 ].ToString( ) == "" ) {
                         MessageBox.Show( "Amount cannot be empty.",
                             "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error );
                         grd.Focus( );
