@@ -182,6 +182,43 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void BudgetComparativeStatement_WithCreditsFirst_ShowsTheOperatingAndNetIncomeAsAShareOfSales()
+        {
+            // June 2026: sales of 1,000, rent of 400 and interest income of 50. With credits first
+            // the operating income of 600 is 60% of sales and the net income of 650 is 65%.
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_Setup.Single().CreditFirstByDefault = true;
+                db.SubmitChanges();
+                GLCompany.PostEntry(db, new DateTime(2026, 6, 20), "June interest", 1010, 7910, 50m);
+            }
+            try
+            {
+                frmReportBudgetComparativeIncomeStatementNew report = new frmReportBudgetComparativeIncomeStatementNew();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportBudgetComparativeTable>)GLCompany.Call(report, "buildDataForBudgetComparativeReport", options);
+
+                Assert.Equal(GLCompany.Call(report, "formatPercentage", 60m), rows.Single(r => r.accountName != null && r.accountName.StartsWith("NET OPERATING")).actualPercentageStr);
+                Assert.Equal(GLCompany.Call(report, "formatPercentage", 65m), rows.Last().actualPercentageStr);
+                report.Dispose();
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Setup.Single().CreditFirstByDefault = false;
+                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "June interest");
+                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void IncomeStatement_FromMidMonth_CountsTheMonthsEarlierInventoryInTheBeginningInventory()
         {
             // Inventory (type 8) bought on 5 June 2026; the statement runs from 15 to 30 June with

@@ -59,10 +59,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             totals.ytdBudgetVarianceAmountStr = formatAmount(net(x => x.ytdBudgetVarianceAmount));
             if (glSetUp.creditFirstByDefault)
             {
-                totals.actualPercentageStr = formatPercentage(net(x => x.actualAmount));
-                totals.actualBudgetVariancePercentageStr = formatPercentage(net(x => x.actualBudgetAmount));
-                totals.ytdPercentageStr = formatPercentage(net(x => x.ytdAmount));
-                totals.ytdBudgetVariancePercentageStr = formatPercentage(net(x => x.ytdBudgetAmount));
+                totals.actualPercentageStr = formatPercentage(net(x => x.actualPercentage));
+                totals.actualBudgetVariancePercentageStr = formatPercentage(net(x => x.actualBudgetVariancePercentage));
+                totals.ytdPercentageStr = formatPercentage(net(x => x.ytdPercentage));
+                totals.ytdBudgetVariancePercentageStr = formatPercentage(net(x => x.ytdBudgetVariancePercentage));
             }
             return totals;
         }

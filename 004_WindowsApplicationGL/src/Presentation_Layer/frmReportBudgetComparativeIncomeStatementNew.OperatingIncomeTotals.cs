@@ -48,25 +48,25 @@ namespace WindowsApplication_GL.Presentation_Layer
                 - (operatingExpense.Sum(x => x.ytdBudgetVarianceAmount)));
 
             // Percentage columns are filled only when credits are shown first. Otherwise they keep
-            // whatever value a new ReportBudgetComparativeTable gives them. They are built from
-            // the credit-signed amounts, not the display amounts above.
+            // whatever value a new ReportBudgetComparativeTable gives them. Each group's
+            // percentages are netted the same way as its amounts above.
             if (glSetUp.creditFirstByDefault)
             {
-                totals.actualPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualAmount))
-                    - (costOfSales.Sum(x => x.actualAmount))
-                    - (operatingExpense.Sum(x => x.actualAmount)));
+                totals.actualPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualPercentage))
+                    - (costOfSales.Sum(x => x.actualPercentage))
+                    - (operatingExpense.Sum(x => x.actualPercentage)));
 
-                totals.actualBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualBudgetAmount))
-                    - (costOfSales.Sum(x => x.actualBudgetAmount))
-                    - (operatingExpense.Sum(x => x.actualBudgetAmount)));
+                totals.actualBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.actualBudgetVariancePercentage))
+                    - (costOfSales.Sum(x => x.actualBudgetVariancePercentage))
+                    - (operatingExpense.Sum(x => x.actualBudgetVariancePercentage)));
 
-                totals.ytdPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdAmount))
-                    - (costOfSales.Sum(x => x.ytdAmount))
-                    - (operatingExpense.Sum(x => x.ytdAmount)));
+                totals.ytdPercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdPercentage))
+                    - (costOfSales.Sum(x => x.ytdPercentage))
+                    - (operatingExpense.Sum(x => x.ytdPercentage)));
 
-                totals.ytdBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdBudgetAmount))
-                    - (costOfSales.Sum(x => x.ytdBudgetAmount))
-                    - (operatingExpense.Sum(x => x.ytdBudgetAmount)));
+                totals.ytdBudgetVariancePercentageStr = formatPercentage((salesOrIncome.Sum(x => x.ytdBudgetVariancePercentage))
+                    - (costOfSales.Sum(x => x.ytdBudgetVariancePercentage))
+                    - (operatingExpense.Sum(x => x.ytdBudgetVariancePercentage)));
             }
 
             return totals;
