@@ -84,18 +84,14 @@ namespace GL.Tests
                 frmReportPLComparative report = new frmReportPLComparative();
                 ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
                 GLCompany.Answering(() => GLCompany.Call(report, "initData"));
-                // The year-to-date ranges the rows are read over are the report's own period dates.
-                var dates = (List<DateTime>)GLCompany.Call(report, "setPeriodDates", options);
-                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, dates);
-                options.YtdStartDate = dates[4];
-                options.priorYtdStartDate = dates[6];
-                options.priorYtdEndDate = dates[7];
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
                 GLCompany.Call(report, "getAllAccountDataNeededForReport", options);
 
                 var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
 
                 Assert.Equal(GLCompany.Call(report, "formatAmount", 1000m), rows.Single(r => r.accountType == "T").currPeriodAmtStr);
                 Assert.Equal(GLCompany.Call(report, "formatAmount", 600m), rows.Single(r => r.accountType == "O").currPeriodAmtStr);
+                Assert.Equal(GLCompany.Call(report, "formatAmount", 700m), rows.Single(r => r.accountType == "T").ytdAmtStr);
             }
             finally
             {

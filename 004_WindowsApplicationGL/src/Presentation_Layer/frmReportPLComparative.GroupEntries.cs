@@ -18,14 +18,14 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             // Both bounds are inclusive, so entries posted on the YTD start date and on the end
             // date are counted.
-            return allAccountsData.FindAll(entry => entry.entryDate >= options.YtdStartDate && entry.entryDate <= options.endDate.Value);
+            return allAccountsData.FindAll(entry => entry.entryDate >= datesByPeriod[YTD_STARTDATE] && entry.entryDate <= options.endDate.Value);
         }
 
         //Method for setting all Statement of Achivity PriorYtd Entries
         [MethodImpl(MethodImplOptions.NoInlining)]
 		private List<ReportPLComparativeTable> setPriorYtdEntries(ReportOptions options)
         {
-            return allAccountsData.FindAll(entry => entry.entryDate >=options.priorYtdStartDate.Value && entry.entryDate <= options.priorYtdEndDate.Value);
+            return allAccountsData.FindAll(entry => entry.entryDate >=datesByPeriod[PREV_YTD_STARTDATE] && entry.entryDate <= datesByPeriod[PREV_YTD_ENDDATE]);
         }
 
         //Method for setting all Statement of Achivity TwoYearsPriorYtd Entries
