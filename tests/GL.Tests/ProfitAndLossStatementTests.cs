@@ -178,6 +178,43 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void NewComparativeStatement_ForJune_CountsTheEarlierMonthsInTheYearToDate()
+        {
+            // Sales of 300 in May 2026 and of 200 in May 2025; June 2026 has the sale of 1,000. For
+            // June the year-to-date sales are 1,300 and the prior year to date's 200.
+            using (MyDatabaseContext db = company.Db())
+            {
+                GLCompany.PostEntry(db, new DateTime(2026, 5, 10), "May sale", 1010, 3010, 300m);
+                GLCompany.PostEntry(db, new DateTime(2025, 5, 10), "May 2025 sale", 1010, 3010, 200m);
+            }
+            try
+            {
+                frmReportPLComparativeNew report = new frmReportPLComparativeNew();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
+                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+
+                Assert.Equal(1300m, rows.Single(r => r.accountName == "^ Sales").ytdAmt);
+                Assert.Equal(200m, rows.Single(r => r.accountName == "^ Sales").priorYtdAmt);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => l.VendorItemDesc == "May sale" || l.VendorItemDesc == "May 2025 sale").ToList())
+                    {
+                        db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                        db.GL_Ledger.DeleteOnSubmit(ledger);
+                    }
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void BudgetComparativeStatement_WithCreditsFirst_ShowsTheOperatingAndNetIncomeAsAShareOfSales()
         {
             // June 2026: sales of 1,000, rent of 400 and interest income of 50. With credits first

@@ -356,7 +356,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(delegate (ReportPLComparativeTable r)
             {
-                return r.entryDate.Value.CompareTo(options.startDate) >= 0 &&
+                return r.entryDate.Value.CompareTo(datesByPeriod[YTD_STARTDATE]) >= 0 &&
                   r.entryDate.Value.CompareTo(options.endDate) <= 0;
             });
 
@@ -367,7 +367,7 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             List<ReportPLComparativeTable> entries = allAccountsData.FindAll(delegate (ReportPLComparativeTable r)
             {
-                return r.entryDate.Value.CompareTo(options.startDate.Value.AddYears(-1)) >= 0 &&
+                return r.entryDate.Value.CompareTo(datesByPeriod[YTD_STARTDATE].AddYears(-1)) >= 0 &&
                   r.entryDate.Value.CompareTo(options.endDate.Value.AddYears(-1)) <= 0;
             });
 
