@@ -558,7 +558,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 
 
 
-                // The report form is only constructed here. It is never shown from this method.
+                // The report form's constructor prints the entries and shows the preview itself.
                 frmReportGLEntries winFrmReportGLEntries = new frmReportGLEntries(glPrintEntries);
 
             }
