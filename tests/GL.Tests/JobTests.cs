@@ -145,6 +145,49 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void Journals_AnEditThatTakesTheIdOfAnotherJournalIsRefused()
+        {
+            long id;
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_Journal.InsertOnSubmit(new GL_Journal { JournalID = "21", JournalName = "Receipts Journal" });
+                GL_Journal edited = new GL_Journal { JournalID = "22", JournalName = "Payments Journal" };
+                db.GL_Journal.InsertOnSubmit(edited);
+                db.SubmitChanges();
+                id = edited.Id;
+            }
+            try
+            {
+                frmAddNewGLJournal edit = new frmAddNewGLJournal(id);
+                GLCompany.Field<C1TextBox>(edit, "txtJournalID").Text = "21";
+
+                GLCompany.Answering(() => GLCompany.Call(edit, "btnOk_Click", null, EventArgs.Empty));
+
+                using (MyDatabaseContext db = company.Db())
+                {
+                    Assert.Single(db.GL_Journal, j => j.JournalID == "21");
+                    Assert.Equal("22", db.GL_Journal.Single(j => j.Id == id).JournalID);
+                }
+
+                // Its own ID is kept while the name is changed.
+                GLCompany.Field<C1TextBox>(edit, "txtJournalID").Text = "22";
+                GLCompany.Field<C1TextBox>(edit, "txtJournalName").Text = "Payments Journal 2";
+                GLCompany.Answering(() => GLCompany.Call(edit, "btnOk_Click", null, EventArgs.Empty));
+                using (MyDatabaseContext db = company.Db())
+                    Assert.Equal("Payments Journal 2", db.GL_Journal.Single(j => j.Id == id).JournalName);
+                edit.Dispose();
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Journal.DeleteAllOnSubmit(db.GL_Journal.Where(j => j.JournalID == "21" || j.Id == id));
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void TrialBalance_ShowsTheBalanceOfEachAccountAndPrintsIt()
         {
             frmReportTrialBalanceNew report = new frmReportTrialBalanceNew();
@@ -208,6 +251,45 @@ namespace GL.Tests
                     GL_Setup setup = db.GL_Setup.Single();
                     setup.UseSpecialSymbols = setup.CreditFirstByDefault = false;
                     db.GL_Budget.DeleteAllOnSubmit(db.GL_Budget);
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
+        public void BudgetComparativeStatement_ForNoDepartmentPrintsTheEntriesWithNoDepartment()
+        {
+            // The June rent (400.00) is booked to department 20; the cash sale (1,000.00) has none.
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "20", DepartmentName = "Service" });
+                db.SubmitChanges();
+                long dept = db.Main_Departments.Single(d => d.DepartmentID == "20").Id;
+                long rent = db.GL_Ledger.Single(l => l.VendorItemDesc == "June rent").Id;
+                foreach (GL_LedgerDetails line in db.GL_LedgerDetails.Where(d => d.IdLedger == rent))
+                    line.IdDepartment = dept;
+                db.SubmitChanges();
+            }
+            try
+            {
+                frmBudgetComparativeReportOptionsNew options = null;
+                GLCompany.Answering(() => options = new frmBudgetComparativeReportOptionsNew());
+                GLCompany.SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
+                GLCompany.Pick<MainDepartmentsTable>(GLCompany.Field<C1Combo>(options, "cmbDept"), d => d.departmentName == "No Department");
+
+                string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+
+                Assert.Matches(@"Sales +1,000\.00", text);
+                Assert.DoesNotContain("Rent", text);
+                options.Dispose();
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    foreach (GL_LedgerDetails line in db.GL_LedgerDetails.Where(d => d.IdDepartment != 0))
+                        line.IdDepartment = 0;
+                    db.Main_Departments.DeleteAllOnSubmit(db.Main_Departments);
                     db.SubmitChanges();
                 }
             }

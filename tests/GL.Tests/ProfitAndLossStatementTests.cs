@@ -69,6 +69,189 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void ComparativeStatement_ForJune_ShowsJunesGrossProfitAndOperatingIncomeInTheCurrentPeriod()
+        {
+            // Cost of goods of 300 and interest income of 50 in May 2026; June has the sale of
+            // 1,000 and the rent of 400. For June the gross profit is 1,000 and the operating
+            // income 600: May's cost of goods belongs only to the year to date.
+            using (MyDatabaseContext db = company.Db())
+            {
+                GLCompany.PostEntry(db, new DateTime(2026, 5, 10), "May goods", 5010, 1010, 300m);
+                GLCompany.PostEntry(db, new DateTime(2026, 5, 10), "May interest", 1010, 7910, 50m);
+            }
+            try
+            {
+                frmReportPLComparative report = new frmReportPLComparative();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
+                GLCompany.Call(report, "getAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+
+                Assert.Equal(GLCompany.Call(report, "formatAmount", 1000m), rows.Single(r => r.accountType == "T").currPeriodAmtStr);
+                Assert.Equal(GLCompany.Call(report, "formatAmount", 600m), rows.Single(r => r.accountType == "O").currPeriodAmtStr);
+                Assert.Equal(GLCompany.Call(report, "formatAmount", 700m), rows.Single(r => r.accountType == "T").ytdAmtStr);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => l.VendorItemDesc == "May goods" || l.VendorItemDesc == "May interest").ToList())
+                    {
+                        db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                        db.GL_Ledger.DeleteOnSubmit(ledger);
+                    }
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
+        public void NewComparativeStatement_WithCreditsFirst_ShowsTheOperatingIncomeAsAShareOfSales()
+        {
+            // June 2026: sales of 1,000, rent of 400 and interest income of 50. With credits first
+            // the operating income of 600 is 60% of sales.
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_Setup.Single().CreditFirstByDefault = true;
+                db.SubmitChanges();
+                GLCompany.PostEntry(db, new DateTime(2026, 6, 20), "June interest", 1010, 7910, 50m);
+            }
+            try
+            {
+                frmReportPLComparativeNew report = new frmReportPLComparativeNew();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
+                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+
+                Assert.Equal(GLCompany.Call(report, "formatPercentage", 60m), rows.Single(r => r.accountType == "Income").currPeriodPerStr);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Setup.Single().CreditFirstByDefault = false;
+                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "June interest");
+                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
+        public void NewComparativeStatement_ForNonDepartmental_AddsNoOtherAccountsOpeningBalance()
+        {
+            // A company with a department and an opening balance of 2,500 on Petty Cash for 2026;
+            // the Non Departmental statement for June lists Rent with June's rent of 400.
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.Main_Departments.InsertOnSubmit(new Main_Departments { DepartmentID = "10", DepartmentName = "Sales" });
+                db.GL_Master.InsertOnSubmit(new GL_Master { IdChartOfAccounts = company.AccountId(1020), IdDepartment = 0, BeginningYear = 2026, OpeningBalance = 2500m });
+                db.SubmitChanges();
+            }
+            try
+            {
+                frmReportPLComparativeNew report = new frmReportPLComparativeNew();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = -1, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
+                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+
+                Assert.Equal(400m, rows.Single(r => r.accountName == "^ Rent").currPeriodAmt);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Master.DeleteAllOnSubmit(db.GL_Master.Where(m => m.IdChartOfAccounts == company.AccountId(1020)));
+                    db.Main_Departments.DeleteAllOnSubmit(db.Main_Departments);
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
+        public void NewComparativeStatement_ForJune_CountsTheEarlierMonthsInTheYearToDate()
+        {
+            // Sales of 300 in May 2026 and of 200 in May 2025; June 2026 has the sale of 1,000. For
+            // June the year-to-date sales are 1,300 and the prior year to date's 200.
+            using (MyDatabaseContext db = company.Db())
+            {
+                GLCompany.PostEntry(db, new DateTime(2026, 5, 10), "May sale", 1010, 3010, 300m);
+                GLCompany.PostEntry(db, new DateTime(2025, 5, 10), "May 2025 sale", 1010, 3010, 200m);
+            }
+            try
+            {
+                frmReportPLComparativeNew report = new frmReportPLComparativeNew();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
+                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+
+                Assert.Equal(1300m, rows.Single(r => r.accountName == "^ Sales").ytdAmt);
+                Assert.Equal(200m, rows.Single(r => r.accountName == "^ Sales").priorYtdAmt);
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => l.VendorItemDesc == "May sale" || l.VendorItemDesc == "May 2025 sale").ToList())
+                    {
+                        db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                        db.GL_Ledger.DeleteOnSubmit(ledger);
+                    }
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
+        public void BudgetComparativeStatement_WithCreditsFirst_ShowsTheOperatingAndNetIncomeAsAShareOfSales()
+        {
+            // June 2026: sales of 1,000, rent of 400 and interest income of 50. With credits first
+            // the operating income of 600 is 60% of sales and the net income of 650 is 65%.
+            using (MyDatabaseContext db = company.Db())
+            {
+                db.GL_Setup.Single().CreditFirstByDefault = true;
+                db.SubmitChanges();
+                GLCompany.PostEntry(db, new DateTime(2026, 6, 20), "June interest", 1010, 7910, 50m);
+            }
+            try
+            {
+                frmReportBudgetComparativeIncomeStatementNew report = new frmReportBudgetComparativeIncomeStatementNew();
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
+
+                var rows = (List<ReportBudgetComparativeTable>)GLCompany.Call(report, "buildDataForBudgetComparativeReport", options);
+
+                Assert.Equal(GLCompany.Call(report, "formatPercentage", 60m), rows.Single(r => r.accountName != null && r.accountName.StartsWith("NET OPERATING")).actualPercentageStr);
+                Assert.Equal(GLCompany.Call(report, "formatPercentage", 65m), rows.Last().actualPercentageStr);
+                report.Dispose();
+            }
+            finally
+            {
+                using (MyDatabaseContext db = company.Db())
+                {
+                    db.GL_Setup.Single().CreditFirstByDefault = false;
+                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "June interest");
+                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    db.SubmitChanges();
+                }
+            }
+        }
+
+        [Fact]
         public void IncomeStatement_FromMidMonth_CountsTheMonthsEarlierInventoryInTheBeginningInventory()
         {
             // Inventory (type 8) bought on 5 June 2026; the statement runs from 15 to 30 June with

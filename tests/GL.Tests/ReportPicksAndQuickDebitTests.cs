@@ -167,6 +167,20 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void LedgerJournal_WithAJournalNameNotOnFile_SaysSoAndPrintsNothing()
+        {
+            frmLedgerJournalReportOptionsNew options = null;
+            GLCompany.Answering(() => options = new frmLedgerJournalReportOptionsNew());
+            SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
+            GLCompany.Field<C1Combo>(options, "cmbJournal").Text = "No Such Journal";
+
+            List<string> messages = Messages(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+
+            Assert.Equal("The journal code entered does not exist!", messages.Single());
+            options.Dispose();
+        }
+
+        [Fact]
         public void QuickDebit_SavesTheDebitToItsAccountPaidFromTheCashAccount()
         {
             frmGLEntries entries = null;
@@ -204,6 +218,63 @@ namespace GL.Tests
                 db.GL_Ledger.DeleteOnSubmit(ledger);
                 db.SubmitChanges();
             }
+            GLCompany.Answering(() => quick.Close());
+            entries.Dispose();
+        }
+
+        [Fact]
+        public void QuickDebit_ARowWhoseAccountWasClearedIsRefusedWithTheScreensMessage()
+        {
+            frmGLEntries entries = null;
+            GLCompany.Answering(() => { entries = new frmGLEntries(); entries.Show(); });
+            GLCompany.Answering(() => GLCompany.Call(entries, "btnQuickDebit_Click", null, EventArgs.Empty));
+            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
+            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
+            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
+            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = new DateTime(2026, 7, 6);
+            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
+
+            // An account number the chart lacks: the offer to add it is turned down and the cell is
+            // cleared, so the row has an item number and an amount but no account.
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(quick, "grdDebit");
+            Type(grid, 1, "checkNo", "1");
+            GLCompany.Answering(() => Type(grid, 1, "accountNumber", "7515"));
+            Type(grid, 1, "amount", "180");
+            Assert.Equal("", grid[1, "accountNumber"]);
+
+            List<string> messages = Messages(() => GLCompany.Call(quick, "btnSave_Click", null, EventArgs.Empty));
+            Assert.StartsWith("Account Number cannot be empty", messages.Single());
+            using (MyDatabaseContext db = company.Db())
+                Assert.DoesNotContain(db.GL_Ledger, l => l.EntryDate == new DateTime(2026, 7, 6));
+            GLCompany.Answering(() => quick.Close());
+            entries.Dispose();
+        }
+
+        [Fact]
+        public void QuickDebit_ARowWhoseAmountTheVendorClearedIsRefusedWithTheScreensMessage()
+        {
+            frmGLEntries entries = null;
+            GLCompany.Answering(() => { entries = new frmGLEntries(); entries.Show(); });
+            GLCompany.Answering(() => GLCompany.Call(entries, "btnQuickDebit_Click", null, EventArgs.Empty));
+            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
+            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
+            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
+            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = new DateTime(2026, 7, 7);
+            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
+
+            // ACME has no default account, so picking it clears the row's account and amount; the
+            // account is then typed and the amount forgotten.
+            C1FlexGrid grid = GLCompany.Field<C1FlexGrid>(quick, "grdDebit");
+            Type(grid, 1, "checkNo", "1");
+            Type(grid, 1, "vendorID", "ACME");
+            Type(grid, 1, "accountNumber", "7510");
+            Type(grid, 1, "dept", "10");
+            Assert.Equal("", grid[1, "amount"]);
+
+            List<string> messages = Messages(() => GLCompany.Call(quick, "btnSave_Click", null, EventArgs.Empty));
+            Assert.StartsWith("Amount cannot be empty", messages.Single());
+            using (MyDatabaseContext db = company.Db())
+                Assert.DoesNotContain(db.GL_Ledger, l => l.EntryDate == new DateTime(2026, 7, 7));
             GLCompany.Answering(() => quick.Close());
             entries.Dispose();
         }

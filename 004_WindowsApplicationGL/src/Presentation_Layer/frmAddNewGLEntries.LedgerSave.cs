@@ -188,7 +188,7 @@ namespace WindowsApplication_GL.Presentation_Layer
 		else if (grd.Name == SeedData.eHJNYN113(32261)) led.credit = true;
 		if (led.idAccount != 0) 
 		{
-		if (grd[r,SeedData.eHJNYN113(32283)] != string.Empty || grd[r,SeedData.eHJNYN113(32307)] != string.Empty) ledgerDetails.Add(led);
+		if (Convert.ToString(grd[r,SeedData.eHJNYN113(32283)]) != string.Empty || Convert.ToString(grd[r,SeedData.eHJNYN113(32307)]) != string.Empty) ledgerDetails.Add(led);
 		else
 		{
 		if(led.id!=0) glc.deleteGLLedgerDetailsById(led.id);
@@ -329,9 +329,8 @@ namespace WindowsApplication_GL.Presentation_Layer
 		glc.updateLedger(ledger);
 		List<LedgerDetailsTable> ledgerDetailsToUpdate = ledgerDetails.FindAll(l => l.id > 0);
 		List<LedgerDetailsTable> ledgerDetailsToSave = ledgerDetails.FindAll(l => l.id == 0);
-		// Old lines whose id is not among the updated ones are deleted. This only runs when at
-		// least one line keeps its id, so if every line is new the old ones stay.
-		if (ledgerDetailsToUpdate.Count > 0)
+		// Old lines whose id is not among the updated ones are deleted, also when every line is new.
+		if (ledgerDetailsToUpdate.Count > 0 || oldLedgdetails.Count > 0)
 		{
 		List<LedgerDetailsTable> ledgerDetailsToDelete = oldLedgdetails.Where(o => !ledgerDetailsToUpdate.Any(p => p.id == o.id)).ToList();
 		
