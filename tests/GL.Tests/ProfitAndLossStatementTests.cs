@@ -83,11 +83,7 @@ namespace GL.Tests
             {
                 frmReportPLComparative report = new frmReportPLComparative();
                 ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
-                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
-                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
-                GLCompany.Call(report, "getAllAccountDataNeededForReport", options);
-
-                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+                List<ReportPLComparativeTable> rows = ComparativeRows(report, "getAllAccountDataNeededForReport", options);
 
                 Assert.Equal(GLCompany.Call(report, "formatAmount", 1000m), rows.Single(r => r.accountType == "T").currPeriodAmtStr);
                 Assert.Equal(GLCompany.Call(report, "formatAmount", 600m), rows.Single(r => r.accountType == "O").currPeriodAmtStr);
@@ -97,11 +93,7 @@ namespace GL.Tests
             {
                 using (MyDatabaseContext db = company.Db())
                 {
-                    foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => l.VendorItemDesc == "May goods" || l.VendorItemDesc == "May interest").ToList())
-                    {
-                        db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
-                        db.GL_Ledger.DeleteOnSubmit(ledger);
-                    }
+                    RemoveEntries(db, "May goods", "May interest");
                     db.SubmitChanges();
                 }
             }
@@ -122,11 +114,7 @@ namespace GL.Tests
             {
                 frmReportPLComparativeNew report = new frmReportPLComparativeNew();
                 ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
-                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
-                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
-                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
-
-                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+                List<ReportPLComparativeTable> rows = ComparativeRows(report, "GetAllAccountDataNeededForReport", options);
 
                 Assert.Equal(GLCompany.Call(report, "formatPercentage", 60m), rows.Single(r => r.accountType == "Income").currPeriodPerStr);
             }
@@ -135,9 +123,7 @@ namespace GL.Tests
                 using (MyDatabaseContext db = company.Db())
                 {
                     db.GL_Setup.Single().CreditFirstByDefault = false;
-                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "June interest");
-                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
-                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    RemoveEntries(db, "June interest");
                     db.SubmitChanges();
                 }
             }
@@ -158,11 +144,7 @@ namespace GL.Tests
             {
                 frmReportPLComparativeNew report = new frmReportPLComparativeNew();
                 ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = -1, optionsChosen = "" };
-                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
-                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
-                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
-
-                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+                List<ReportPLComparativeTable> rows = ComparativeRows(report, "GetAllAccountDataNeededForReport", options);
 
                 Assert.Equal(400m, rows.Single(r => r.accountName == "^ Rent").currPeriodAmt);
             }
@@ -191,11 +173,7 @@ namespace GL.Tests
             {
                 frmReportPLComparativeNew report = new frmReportPLComparativeNew();
                 ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), idDept = 0, optionsChosen = "" };
-                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
-                report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
-                GLCompany.Call(report, "GetAllAccountDataNeededForReport", options);
-
-                var rows = (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+                List<ReportPLComparativeTable> rows = ComparativeRows(report, "GetAllAccountDataNeededForReport", options);
 
                 Assert.Equal(1300m, rows.Single(r => r.accountName == "^ Sales").ytdAmt);
                 Assert.Equal(200m, rows.Single(r => r.accountName == "^ Sales").priorYtdAmt);
@@ -204,11 +182,7 @@ namespace GL.Tests
             {
                 using (MyDatabaseContext db = company.Db())
                 {
-                    foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => l.VendorItemDesc == "May sale" || l.VendorItemDesc == "May 2025 sale").ToList())
-                    {
-                        db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
-                        db.GL_Ledger.DeleteOnSubmit(ledger);
-                    }
+                    RemoveEntries(db, "May sale", "May 2025 sale");
                     db.SubmitChanges();
                 }
             }
@@ -243,9 +217,7 @@ namespace GL.Tests
                 using (MyDatabaseContext db = company.Db())
                 {
                     db.GL_Setup.Single().CreditFirstByDefault = false;
-                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "June interest");
-                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
-                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    RemoveEntries(db, "June interest");
                     db.SubmitChanges();
                 }
             }
@@ -288,13 +260,30 @@ namespace GL.Tests
                 using (MyDatabaseContext db = company.Db())
                 {
                     db.GL_Setup.Single().PrintInventoryPL = false;
-                    GL_Ledger ledger = db.GL_Ledger.Single(l => l.VendorItemDesc == "Stock bought");
-                    db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
-                    db.GL_Ledger.DeleteOnSubmit(ledger);
+                    RemoveEntries(db, "Stock bought");
                     db.SubmitChanges();
                     db.GL_ChartOfAccounts.DeleteAllOnSubmit(db.GL_ChartOfAccounts.Where(c => accounts.Contains(c.Id)));
                     db.SubmitChanges();
                 }
+            }
+        }
+
+        /// <summary>Loads a comparative statement's data for the options as its handlers do and builds its rows.</summary>
+        private static List<ReportPLComparativeTable> ComparativeRows(object report, string loadData, ReportOptions options)
+        {
+            GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+            report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
+            GLCompany.Call(report, loadData, options);
+            return (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
+        }
+
+        /// <summary>Deletes the entries with these descriptions and their lines; the caller submits.</summary>
+        private static void RemoveEntries(MyDatabaseContext db, params string[] descriptions)
+        {
+            foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => descriptions.Contains(l.VendorItemDesc)).ToList())
+            {
+                db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                db.GL_Ledger.DeleteOnSubmit(ledger);
             }
         }
 

@@ -48,6 +48,21 @@ namespace GL.Tests
             }
         }
 
+        /// <summary>Opens Quick Debit from the entries list, paying from Cash - General (1010) on the date.</summary>
+        private static frmGlDebitQuickEntry OpenQuickDebit(DateTime date, out frmGLEntries entries)
+        {
+            frmGLEntries list = null;
+            GLCompany.Answering(() => { list = new frmGLEntries(); list.Show(); });
+            entries = list;
+            GLCompany.Answering(() => GLCompany.Call(list, "btnQuickDebit_Click", null, EventArgs.Empty));
+            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
+            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
+            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
+            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = date;
+            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
+            return quick;
+        }
+
         /// <summary>Runs a job and gives the text of each message box it shows (each closed at once).</summary>
         private static List<string> Messages(Action job)
         {
@@ -183,15 +198,8 @@ namespace GL.Tests
         [Fact]
         public void QuickDebit_SavesTheDebitToItsAccountPaidFromTheCashAccount()
         {
-            frmGLEntries entries = null;
-            GLCompany.Answering(() => { entries = new frmGLEntries(); entries.Show(); });
-            GLCompany.Answering(() => GLCompany.Call(entries, "btnQuickDebit_Click", null, EventArgs.Empty));
-            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
-            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
-            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
+            frmGlDebitQuickEntry quick = OpenQuickDebit(new DateTime(2026, 7, 3), out frmGLEntries entries);
             Assert.Equal("Cash - General", GLCompany.Field<C1Combo>(quick, "cmbCashAccountName").Text);
-            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = new DateTime(2026, 7, 3);
-            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
 
             // Save with nothing in the grid answers with the screen's own message and saves nothing.
             List<string> messages = Messages(() => GLCompany.Call(quick, "btnSave_Click", null, EventArgs.Empty));
@@ -225,14 +233,7 @@ namespace GL.Tests
         [Fact]
         public void QuickDebit_ARowWhoseAccountWasClearedIsRefusedWithTheScreensMessage()
         {
-            frmGLEntries entries = null;
-            GLCompany.Answering(() => { entries = new frmGLEntries(); entries.Show(); });
-            GLCompany.Answering(() => GLCompany.Call(entries, "btnQuickDebit_Click", null, EventArgs.Empty));
-            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
-            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
-            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
-            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = new DateTime(2026, 7, 6);
-            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
+            frmGlDebitQuickEntry quick = OpenQuickDebit(new DateTime(2026, 7, 6), out frmGLEntries entries);
 
             // An account number the chart lacks: the offer to add it is turned down and the cell is
             // cleared, so the row has an item number and an amount but no account.
@@ -253,14 +254,7 @@ namespace GL.Tests
         [Fact]
         public void QuickDebit_ARowWhoseAmountTheVendorClearedIsRefusedWithTheScreensMessage()
         {
-            frmGLEntries entries = null;
-            GLCompany.Answering(() => { entries = new frmGLEntries(); entries.Show(); });
-            GLCompany.Answering(() => GLCompany.Call(entries, "btnQuickDebit_Click", null, EventArgs.Empty));
-            frmGlDebitQuickEntry quick = Application.OpenForms.OfType<frmGlDebitQuickEntry>().Single();
-            GLCompany.Field<C1Combo>(quick, "cmbCashAccountNumber").Text = "1010";
-            GLCompany.Call(quick, "cmbCashAccountNumber_KeyPress", null, new KeyPressEventArgs('\r'));
-            GLCompany.Field<C1DateEdit>(quick, "dateEditDate").Value = new DateTime(2026, 7, 7);
-            GLCompany.Call(quick, "dateEditDate_KeyPress", null, new KeyPressEventArgs('\r'));
+            frmGlDebitQuickEntry quick = OpenQuickDebit(new DateTime(2026, 7, 7), out frmGLEntries entries);
 
             // ACME has no default account, so picking it clears the row's account and amount; the
             // account is then typed and the amount forgotten.
