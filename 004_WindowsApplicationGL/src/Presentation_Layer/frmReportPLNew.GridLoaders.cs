@@ -846,9 +846,9 @@ namespace WindowsApplication_GL.Presentation_Layer
                 // back depends on the current culture for both steps. options.endDate must hold a
                 // value here, or the parse fails.
                 DateTime endingInventoryStartDate = DateTime.Parse(string.Format("{0:d}", (object)DateTime.Parse(Convert.ToString(options.endDate)).AddYears(-1)));
-                // The filters below compare against endingInventory.accountNumber, which stays at
-                // the type's default value.
-                ReportPLTable endingInventory = new ReportPLTable();
+                // The filters below compare against endingInventory.accountNumber, which is the
+                // inventory account found above.
+                ReportPLTable endingInventory = new ReportPLTable() { accountNumber = inventoryInfo.accountNumber };
                 List<ReportPLTable> source3 = this.plRange.Where<ReportPLTable>((Func<ReportPLTable, bool>)(i =>
                 {
                     DateTime? nullable = i.entryDate;
