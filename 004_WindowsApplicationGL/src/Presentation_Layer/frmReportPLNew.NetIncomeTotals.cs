@@ -82,9 +82,8 @@ namespace WindowsApplication_GL.Presentation_Layer
                     x.accountType = "tgrp";
                     currentGLEntries.Add(x);
                 }
-                // OrderBy is stable, so rows with equal sortorder keep their insertion order:
-                // existing entries, then headers, then totals. This method never sets sortorder on
-                // the added rows.
+                // Sorting by account number puts each header before the accounts of its range and
+                // each total after them.
                 currentGLEntries = currentGLEntries.OrderBy(p => p.accountNumber).ToList();
             }
             return currentGLEntries;
