@@ -228,11 +228,48 @@ namespace GL.Tests
         {
             // Inventory (type 8) bought on 5 June 2026; the statement runs from 15 to 30 June with
             // inventory printed, so the beginning inventory holds the 300 bought before the 15th.
-            long[] accounts;
+            long[] accounts = AddInventoryAccounts(5030, 1010, new DateTime(2026, 6, 5));
+            try
+            {
+                List<ReportPLTable> rows = InventoryStatementRows(new DateTime(2026, 6, 15));
+
+                Assert.Equal(300m, rows.Single(r => r.accountName.Trim() == "Beginning Inventory").fromToAccountTotal);
+            }
+            finally
+            {
+                RemoveInventoryAccounts(accounts);
+            }
+        }
+
+        [Fact]
+        public void IncomeStatement_WithInventoryPrinted_ListsTheEndingInventoryOnce()
+        {
+            // The stock count of 300 is posted to Ending Inventory (type 10) on 20 June 2026; with
+            // inventory printed, cost of sales shows the built ending inventory line in place of
+            // that account's own row.
+            long[] accounts = AddInventoryAccounts(1010, 5050, new DateTime(2026, 6, 20));
+            try
+            {
+                List<ReportPLTable> rows = InventoryStatementRows(new DateTime(2026, 6, 1));
+
+                Assert.Single(rows, r => r.accountName.Trim() == "Ending Inventory");
+            }
+            finally
+            {
+                RemoveInventoryAccounts(accounts);
+            }
+        }
+
+        /// <summary>
+        /// Adds Inventory (5030, type 8), Beginning Inventory (5040, type 9) and Ending Inventory
+        /// (5050, type 10) to cost of sales, prints inventory, and posts "Stock bought" of 300.
+        /// </summary>
+        private long[] AddInventoryAccounts(double debit, double credit, DateTime date)
+        {
             using (MyDatabaseContext db = company.Db())
             {
                 long group = db.GL_ChartOfAccounts.Single(c => c.AccountNumber == 5010).IdGroup.Value;
-                accounts = new[] { (5030, "Inventory", 8), (5040, "Beginning Inventory", 9), (5050, "Ending Inventory", 10) }.Select(a =>
+                long[] accounts = new[] { (5030, "Inventory", 8), (5040, "Beginning Inventory", 9), (5050, "Ending Inventory", 10) }.Select(a =>
                 {
                     GL_ChartOfAccounts account = new GL_ChartOfAccounts { AccountNumber = a.Item1, AccountName = a.Item2, IdGroup = group, AccountActive = true, AccountCashFlow = 0, AccountConsolidateThru = 0, AccountType = (short)a.Item3 };
                     db.GL_ChartOfAccounts.InsertOnSubmit(account);
@@ -241,30 +278,31 @@ namespace GL.Tests
                 }).ToArray();
                 db.GL_Setup.Single().PrintInventoryPL = true;
                 db.SubmitChanges();
-                GLCompany.PostEntry(db, new DateTime(2026, 6, 5), "Stock bought", 5030, 1010, 300m);
+                GLCompany.PostEntry(db, date, "Stock bought", debit, credit, 300m);
+                return accounts;
             }
-            try
-            {
-                frmReportPLNew report = new frmReportPLNew();
-                report.GetType().GetField("inventorySetup", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, true);
-                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
-                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 15), endDate = new DateTime(2026, 6, 30), optionsChosen = "IS1|" };
-                GLCompany.Call(report, "GetAllAccountEntries", options);
+        }
 
-                var rows = (List<ReportPLTable>)GLCompany.Call(report, "buildDataForPLReport", options);
+        /// <summary>Builds the statement with inventory from the start date to 30 June 2026.</summary>
+        private static List<ReportPLTable> InventoryStatementRows(DateTime start)
+        {
+            frmReportPLNew report = new frmReportPLNew();
+            report.GetType().GetField("inventorySetup", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, true);
+            GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+            ReportOptions options = new ReportOptions { startDate = start, endDate = new DateTime(2026, 6, 30), optionsChosen = "IS1|" };
+            GLCompany.Call(report, "GetAllAccountEntries", options);
+            return (List<ReportPLTable>)GLCompany.Call(report, "buildDataForPLReport", options);
+        }
 
-                Assert.Equal(300m, rows.Single(r => r.accountName.Trim() == "Beginning Inventory").fromToAccountTotal);
-            }
-            finally
+        private void RemoveInventoryAccounts(long[] accounts)
+        {
+            using (MyDatabaseContext db = company.Db())
             {
-                using (MyDatabaseContext db = company.Db())
-                {
-                    db.GL_Setup.Single().PrintInventoryPL = false;
-                    RemoveEntries(db, "Stock bought");
-                    db.SubmitChanges();
-                    db.GL_ChartOfAccounts.DeleteAllOnSubmit(db.GL_ChartOfAccounts.Where(c => accounts.Contains(c.Id)));
-                    db.SubmitChanges();
-                }
+                db.GL_Setup.Single().PrintInventoryPL = false;
+                RemoveEntries(db, "Stock bought");
+                db.SubmitChanges();
+                db.GL_ChartOfAccounts.DeleteAllOnSubmit(db.GL_ChartOfAccounts.Where(c => accounts.Contains(c.Id)));
+                db.SubmitChanges();
             }
         }
 

@@ -37,6 +37,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             {
                 newAcct = new ReportPLTable();
                 newAcct.accountNumber = accounts[i].accountNumber;
+                newAcct.idCOA = accounts[i].id;
 
                 // Page-break flags are checked only when the setup lists accounts to break after.
                 // With an empty setting no account is flagged.
