@@ -46,6 +46,28 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void IncomeStatement_ForAnAccountConsolidatedThruRent_ShowsJunesRentInItsLine()
+        {
+            // Payroll Taxes (7020) consolidates through Rent (7510), which has June's rent of 400.
+            SetConsolidateThru(7020, 7510);
+            try
+            {
+                frmReportPLNew report = new frmReportPLNew();
+                GLCompany.Answering(() => GLCompany.Call(report, "initData"));
+                ReportOptions options = new ReportOptions { startDate = new DateTime(2026, 6, 1), endDate = new DateTime(2026, 6, 30), optionsChosen = "IS1|" };
+                GLCompany.Call(report, "GetAllAccountEntries", options);
+
+                var rows = (List<ReportPLTable>)GLCompany.Call(report, "buildDataForPLReport", options);
+
+                Assert.Equal(400m, rows.Single(r => r.accountName.Trim() == "Payroll Taxes").fromToAccountTotal);
+            }
+            finally
+            {
+                SetConsolidateThru(7020, 0);
+            }
+        }
+
+        [Fact]
         public void ComparativeStatement_ForAFiscalYearEndingOnTheTwentyNinthOfFebruary_ComparesWithThePrecedingFiscalYear()
         {
             // The older comparative statement's period dates for the fiscal year March 2023 to

@@ -475,9 +475,10 @@ namespace WindowsApplication_GL.Presentation_Layer
 
         private decimal consolidateGLEntries(ChartOfAccountsTable coa, List<ReportPLTable> accountEntries)
         {
-            // Matches the row's accountNumber against the chart entry's id, not its account
-            // number, and sums only fromToAccountTotal, even when given the year-to-date rows.
-            return accountEntries.FindAll(x => x.accountNumber == coa.id).Sum(x => x.fromToAccountTotal);
+            // Matches the row's accountNumber against the ids of the chart entries numbered from
+            // this account through its consolidate-thru number, and sums only fromToAccountTotal,
+            // even when given the year-to-date rows.
+            return accountEntries.FindAll(x => coas.Exists(c => c.id == x.accountNumber && c.accountNumber >= coa.accountNumber && c.accountNumber <= coa.accountConsolidateThru)).Sum(x => x.fromToAccountTotal);
         }
 
 
@@ -486,9 +487,9 @@ namespace WindowsApplication_GL.Presentation_Layer
         {
             decimal total = 0.00m;
 
-            // Every chart entry sharing the account number is included, so one account used in
-            // several departments adds each opening balance.
-            List<ChartOfAccountsTable> chartOfAccountEntries = accounts.FindAll(x => x.accountNumber == coa.accountNumber);
+            // Every chart entry numbered from this account through its consolidate-thru number
+            // adds its opening balance.
+            List<ChartOfAccountsTable> chartOfAccountEntries = accounts.FindAll(x => x.accountNumber >= coa.accountNumber && x.accountNumber <= coa.accountConsolidateThru);
             foreach (ChartOfAccountsTable chartOfAccount in chartOfAccountEntries)
             {
                 total += getOpeningBalancesFromMaster(chartOfAccount.id);
