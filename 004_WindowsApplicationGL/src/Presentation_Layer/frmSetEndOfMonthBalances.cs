@@ -77,7 +77,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             for (int i = 0; i < cmb.ListCount; i++)
             {
                 string first = cmb.GetItemText(i, "departmentName");
-                string second = cmb.GetItemText(i, "departmentNumber");
+                string second = cmb.GetItemText(i, "departmentID");
                 // The spaces stand in for the gap between the two visible columns.
                 currentWidth = TextRenderer.MeasureText(first + "        " + second, cmb.Font).Width;
                 if (currentWidth > maxWidth)
