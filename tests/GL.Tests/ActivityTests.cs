@@ -61,6 +61,24 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void EndOfMonthBalances_OffersTheYearOfAnEarlierEntry()
+        {
+            using (MyDatabaseContext db = company.Db())
+                GLCompany.PostEntry(db, new DateTime(2025, 2, 10), "Last year's sale", 1010, 3010, 80m);
+            frmSetEndOfMonthBalances balances = new frmSetEndOfMonthBalances();
+            string[] years = (string[])GLCompany.Field<C1Combo>(balances, "cmbYear").DataSource;
+            balances.Dispose();
+            using (MyDatabaseContext db = company.Db())
+            {
+                GL_Ledger old = db.GL_Ledger.Single(l => l.VendorItemDesc == "Last year's sale");
+                db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == old.Id));
+                db.GL_Ledger.DeleteOnSubmit(old);
+                db.SubmitChanges();
+            }
+            Assert.Contains("2025", years);
+        }
+
+        [Fact]
         public void YearEndClose_CarriesTheBalancesAndTheYearsIncomeIntoNextYear()
         {
             frmYearEndCloseOut close = null;

@@ -149,6 +149,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             string currentYear = string.Empty;
             List<string> yearsList = new List<string>();
             currentYear = getCurrentYear();
+            // Newest first, down to the year of the oldest ledger entry; an empty ledger gives 0.
+            int lowestYear = new GLController().getLowestYear();
+            for (int year = int.Parse(currentYear); lowestYear != 0 && year >= lowestYear; year--)
+                yearsList.Add(year.ToString());
             if (yearsList.Find(i => i == currentYear) == null)
             {
                 yearsList.Insert(0, currentYear);
