@@ -650,23 +650,23 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     userOptions.startAccountNumber = gcoas[0].headerAccount;
                     userOptions.endAccountNumber = gcoas[11].totalAccount;
-                    userOptions.reportName = "Vendor Activity";
+                    userOptions.reportName = "Total";
                 }
                 else if ((cmbDebitAccount.Text != string.Empty) && (cmbCreditAccount.Text == string.Empty))
                 {
-                    userOptions.reportName = "Vendor Activity When Credit Account Default";
+                    userOptions.reportName = "In-State";
                     userOptions.startAccountNumber = float.Parse(cmbDebitAccount.Text);
                     userOptions.endAccountNumber = userOptions.startAccountNumber;                   
                 }
                 else if ((cmbDebitAccount.Text == string.Empty) && (cmbCreditAccount.Text != string.Empty))
                 {
-                    userOptions.reportName = "Vendor Activity When Debit Account Default";
+                    userOptions.reportName = "Out-State";
                     userOptions.startAccountNumber = float.Parse(cmbCreditAccount.Text);
                     userOptions.endAccountNumber = userOptions.startAccountNumber;
                 }
                 else
                 {
-                    userOptions.reportName = "VendorActivity";
+                    userOptions.reportName = "Debit/Credit Balance";
                     userOptions.startAccountNumber = float.Parse(cmbDebitAccount.Text);
                     userOptions.endAccountNumber = float.Parse(cmbCreditAccount.Text);
                 }
