@@ -99,6 +99,20 @@ namespace GL.Tests
         }
 
         [Fact]
+        public void VendorActivity_SuppressVendorsWithZeroActivityLeavesOutAVendorWithNoChecks()
+        {
+            frmVendorActivityReportOptionsNew options = null;
+            GLCompany.Answering(() => options = new frmVendorActivityReportOptionsNew());
+            SetDates(options, new DateTime(2026, 6, 1), new DateTime(2026, 6, 30));
+            GLCompany.Field<C1CheckBox>(options, "chkBoxSuppressVendorsWithZeroActivity").Checked = true;
+
+            string text = company.Printed(() => GLCompany.Call(options, "btnOk_Click", null, EventArgs.Empty));
+
+            Assert.DoesNotContain("ACME", text);
+            options.Dispose();
+        }
+
+        [Fact]
         public void YearEndClose_RefusesAnIncompleteSplitLeftByASplitThatWentOverTheTotal()
         {
             frmYearEndCloseOut close = null;

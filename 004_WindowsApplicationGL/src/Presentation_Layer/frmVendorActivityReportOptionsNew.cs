@@ -336,18 +336,19 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// The flags are "*" for 1099 vendors only and "+" for suppressing zero-activity vendors.
-        /// Both checked gives "*+", and neither gives an empty string.
+        /// The options are the texts frmReportVendorActivityNew matches, each ended by '|': "Print
+        /// 1099 Vendors Only" and "Supress Zero Accounts" (spelled so there). Neither checked
+        /// gives an empty string.
         /// </summary>
         private string getTheOptionsChosen()
         {
             string result = string.Empty;
 
             if (this.chkBoxPrint1099VendorsOnly.Checked)
-                result = "*";
+                result = "Print 1099 Vendors Only|";
 
             if (this.chkBoxSuppressVendorsWithZeroActivity.Checked)
-                result += "+";
+                result += "Supress Zero Accounts|";
 
             return result;
         }
