@@ -353,16 +353,16 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Only one option string is returned. When both boxes are checked,
-        /// "SuppressVendorsWithZeroActivity" replaces "Print1099VendorsOnly".
+        /// The options are the texts frmReportVendorActivity matches, each ended by '|': "1099
+        /// Vendors Only" and "Suppress Zero Accounts". Both checked send both.
         /// </summary>
         string getTheOptionsChosen()
         {
             string optionschosen = string.Empty;
             if (chkBoxPrint1099VendorsOnly.Checked == true)
-                optionschosen = "Print1099VendorsOnly";
+                optionschosen = "1099 Vendors Only|";
             if (chkBoxSuppressVendorsWithZeroActivity.Checked == true)
-                optionschosen = "SuppressVendorsWithZeroActivity";
+                optionschosen += "Suppress Zero Accounts|";
 
             return optionschosen;
         }
