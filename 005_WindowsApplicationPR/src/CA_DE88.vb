@@ -244,7 +244,7 @@ Public NotInheritable Class CA_DE88
             End If
             If RadioButton2.Checked Then
                 rectPg1.X = xCoordinates + 390
-                C1PdfDocument1.DrawString("", drwFont, Brushes.Black, rectPg1, sf)
+                C1PdfDocument1.DrawString("X", drwFont, Brushes.Black, rectPg1, sf)
             End If
             If RadioButton3.Checked Then
                 rectPg1.X = xCoordinates + 510

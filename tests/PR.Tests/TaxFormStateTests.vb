@@ -273,6 +273,24 @@ Public Class TaxFormStateTests
         Assert.Contains("1,325.50", text)
     End Sub
 
+    ''' <summary>California's DE 88 marks the payment type chosen (the third here) in its upper box and in its lower box.</summary>
+    <Fact>
+    Public Sub CaliforniaDE88_MarksTheThirdPaymentTypeInBothBoxes()
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("California")
+
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of CA_DE88)(f)
+                                                  f.BeginInvoke(Sub()
+                                                                    DirectCast(f.Controls.Find("RadioButton2", True).Single, RadioButton).Checked = True
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items.Cast(Of C1.Win.C1Ribbon.RibbonItem).First(Function(i) i.Name = "RibbonButton7")))
+
+        Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "\bX\b").Count)
+    End Sub
+
     ''' <summary>
     ''' North Carolina's NCUI 101: the quarter's wages, the taxable part up to the state's base and
     ''' the contribution at the state's rate, with the amounts typed into the boxes left for them;
