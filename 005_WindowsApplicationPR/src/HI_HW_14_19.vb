@@ -125,7 +125,7 @@ Partial Class HI_HW_14_19
             ' The 25-unit height with centered line alignment centers text vertically in the box.
             r1 = New RectangleF(iX, iY, 1000, 25)
 
-            Dim strCheck As String = ""
+            Dim strCheck As String = "X"
 
             If CheckBox5.Checked = True Then
                 r1.Y = iY + CheckBox5.Location.Y * dYRatio
@@ -157,7 +157,7 @@ Partial Class HI_HW_14_19
             '1
             r1.Y = iY + TextBox1.Location.Y * dYRatio
             r1.X = iX + TextBox1.Location.X * dXRatio
-            Me.C1PdfDocument1.DrawString(strCheck + TextBox1.Text, Font12, Brushes.Black, r1, oSF)
+            Me.C1PdfDocument1.DrawString(TextBox1.Text, Font12, Brushes.Black, r1, oSF)
             '2
             r1.X = iX + TextBox2.Location.X * dXRatio
             r1.Y = iY + TextBox2.Location.Y * dYRatio

@@ -10,7 +10,7 @@ Imports WindowsApplication_PR
 Public Class TaxFormStateTests
     Implements IDisposable
 
-    Private ReadOnly co As New TaxFormCompany("Arizona,California,Idaho,Illinois,Missouri,New Hampshire,New York,North Carolina,Oregon,Rhode Island,Virginia")
+    Private ReadOnly co As New TaxFormCompany("Arizona,California,Hawaii,Idaho,Illinois,Missouri,New Hampshire,New York,North Carolina,Oregon,Rhode Island,Virginia")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         co.Dispose()
@@ -289,6 +289,24 @@ Public Class TaxFormStateTests
                                               End Sub, Sub() co.Press(co.StateTab, group.Items.Cast(Of C1.Win.C1Ribbon.RibbonItem).First(Function(i) i.Name = "RibbonButton7")))
 
         Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(text, "\bX\b").Count)
+    End Sub
+
+    ''' <summary>Hawaii's HW-14 marks the quarter's box, and prints the year as it shows it.</summary>
+    <Fact>
+    Public Sub HawaiiHW14_MarksTheQuartersBox()
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("Hawaii")
+
+        Dim text = TaxFormCompany.PrintedText(Sub(f)
+                                                  Assert.IsType(Of HI_HW_14_19)(f)
+                                                  f.BeginInvoke(Sub()
+                                                                    TaxFormCompany.Click(f, "ActPrint")
+                                                                    TaxFormCompany.Click(f, "ActCancel")
+                                                                End Sub)
+                                              End Sub, Sub() co.Press(co.StateTab, group.Items.Cast(Of C1.Win.C1Ribbon.RibbonItem).First(Function(i) i.Name = "RibbonButton98")))
+
+        Assert.Matches("\bX\b", text)
+        Assert.Matches("\b2024\b", text)
     End Sub
 
     ''' <summary>
