@@ -156,7 +156,7 @@ Partial Module Module_Calculation
                                 Case 2
                                     int_Sick_Used += _rec.RegHours
 
-                                    If _rec.VacationStartAccrualDate Then
+                                    If _rec.AccrueVacation Then
                                         If IsNothing(_EmployeeInfo.SickStartAccrualDate) Then
                                             int_Sick_Accumulated += _rec.RegHours
                                             check_Sick_Cont = True
@@ -168,7 +168,7 @@ Partial Module Module_Calculation
                                     End If
                                 Case 4
                                     If _check.CheckDate >= dat_VacationFrom Then int_Vac_Used += _rec.RegHours
-                                    If _rec.VacationStartAccrualDate Then
+                                    If _rec.AccrueVacation Then
                                         If IsNothing(_EmployeeInfo.VacationStartAccrualDate) Then
                                             int_Vac_Accumulated += _rec.RegHours
                                             check_Vac_Cont = True
@@ -179,7 +179,7 @@ Partial Module Module_Calculation
                                         End If
                                     End If
                                 Case Else
-                                    If _rec.VacationStartAccrualDate Then
+                                    If _rec.AccrueVacation Then
                                         If IsNothing(_EmployeeInfo.VacationStartAccrualDate) Then
                                             int_Vac_Accumulated += _rec.RegHours
                                             check_Vac_Cont = True

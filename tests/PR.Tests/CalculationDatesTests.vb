@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The calculation's dates: the Medicare tax of a check worked out on a machine that writes the
-''' day before the month, and the vacation and sick year of an employee hired on 29 February.
+''' day before the month, the vacation and sick year of an employee hired on 29 February, and the
+''' vacation and sick figures of a year in which the employee was paid.
 ''' </summary>
 <Collection("PR")>
 Public Class CalculationDatesTests
@@ -28,5 +29,17 @@ Public Class CalculationDatesTests
         Assert.Equal(New Date(2026, 2, 28), GetFirstDateForVacationAndSickTime(New Date(2026, 12, 11), New Date(2024, 2, 29)))
         ' As of January, the year began last February.
         Assert.Equal(New Date(2025, 2, 28), GetFirstDateForVacationAndSickTime(New Date(2026, 1, 15), New Date(2024, 2, 29)))
+    End Sub
+
+    <Fact>
+    Public Sub VacationAndSickFigures_OfAYearWithAPaidCheck_AreWorkedOut()
+        Using co As New Company("PA,CA")
+            Dim id = co.AddEmployee("101", "Lee", "PA", 25D, 40)
+            co.PayGrossToNet(id)
+            ' The caller's stale figures; with no vacation or sick settings and a pay type that accrues nothing, all become 0.
+            Dim f() As Integer = {9, 9, 9, 9, 9, 9}
+            _CalculateVacationAndSickTime(CStr(id), New Date(2026, 12, 31), f(0), f(1), f(2), f(3), f(4), f(5))
+            Assert.Equal({0, 0, 0, 0, 0, 0}, f)
+        End Using
     End Sub
 End Class
