@@ -22,8 +22,8 @@ Partial Module Module_Calculation
                         blo = CBool(pay_code.MED)
                     Case PR_Subject._SocialSecurity
                         blo = CBool(pay_code.FICA)
-                    ' The SUI answer is taken from the SDI column.
-                    Case PR_Subject._SUI
+                    ' The state other answer is taken from the SDI column.
+                    Case PR_Subject._StateOther
                         blo = CBool(pay_code.SDI)
                     Case PR_Subject._City
                         blo = CBool(pay_code.Local)

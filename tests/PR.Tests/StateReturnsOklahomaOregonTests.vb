@@ -1,7 +1,7 @@
 ''' <summary>
 ''' State returns as the main window's state tab opens them: Oklahoma's WTH10001
-''' (period month, total of the typed lines) and Oregon's employee detail OR-132 (the file handed to
-''' the viewer).
+''' (period month, total of the typed lines), Oregon's OQ (the hours of the state other pay types) and
+''' Oregon's employee detail OR-132 (the file handed to the viewer).
 ''' </summary>
 Public Class StateReturnsOklahomaOregonTests
     Implements IDisposable
@@ -52,6 +52,33 @@ Public Class StateReturnsOklahomaOregonTests
         Assert.Equal({"60.00", "72.50"}, shown)
         ' The form's amount box is narrow for the stand-in's font: the print shows 72.5.
         Assert.Contains("72.5", text)
+    End Sub
+
+    ''' <summary>
+    ''' Oregon's OQ of 2023 on shows as the quarter's hours those of the pay lines whose pay type is
+    ''' subject to the state's other tax: 40.
+    ''' </summary>
+    <Fact>
+    Public Sub OregonOQ23_ShowsTheHoursOfThePayTypesSubjectToStateOther()
+        Dim rivera = co.AddEmployee("1", "Rivera", "OR")
+        Dim check = co.AddCheck(rivera, New Date(2024, 5, 15), 1000D, "OR")
+        Using db = co.Context()
+            db.PR_EmployeeInfo.Single(Function(e) e.Id = rivera).Class = 0
+            Dim line = db.PR_PayInformation.Single(Function(p) p.PostID = check)
+            line.RegHours = 40 * 60 : line.OTHours = 0 : line.DTHours = 0
+            db.SubmitChanges()
+        End Using
+        co.ChoosePeriod(co.StateTab, 2024, 2)
+        Dim group = co.ChooseState("Oregon")
+
+        Dim shown As String() = Nothing
+        TaxFormCompany.Answering(Sub(f)
+                                     Assert.IsType(Of OR_OQ_23)(f)
+                                     shown = TaxFormCompany.Shown(f, "TextBox35")
+                                     f.BeginInvoke(Sub() f.Close())
+                                 End Sub, Sub() co.Press(co.StateTab, group.Items(0)))
+
+        Assert.Equal({"40:00"}, shown)
     End Sub
 
     ''' <summary>Oregon's OR-132 of 2023 on hands the viewer its print as a .pdf file.</summary>
