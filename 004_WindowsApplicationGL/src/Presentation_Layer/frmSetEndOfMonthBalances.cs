@@ -77,7 +77,7 @@ namespace WindowsApplication_GL.Presentation_Layer
             for (int i = 0; i < cmb.ListCount; i++)
             {
                 string first = cmb.GetItemText(i, "departmentName");
-                string second = cmb.GetItemText(i, "departmentNumber");
+                string second = cmb.GetItemText(i, "departmentID");
                 // The spaces stand in for the gap between the two visible columns.
                 currentWidth = TextRenderer.MeasureText(first + "        " + second, cmb.Font).Width;
                 if (currentWidth > maxWidth)
@@ -149,6 +149,10 @@ namespace WindowsApplication_GL.Presentation_Layer
             string currentYear = string.Empty;
             List<string> yearsList = new List<string>();
             currentYear = getCurrentYear();
+            // Newest first, down to the year of the oldest ledger entry; an empty ledger gives 0.
+            int lowestYear = new GLController().getLowestYear();
+            for (int year = int.Parse(currentYear); lowestYear != 0 && year >= lowestYear; year--)
+                yearsList.Add(year.ToString());
             if (yearsList.Find(i => i == currentYear) == null)
             {
                 yearsList.Insert(0, currentYear);

@@ -353,16 +353,16 @@ namespace WindowsApplication_GL.Presentation_Layer
         }
 
         /// <summary>
-        /// Only one option string is returned. When both boxes are checked,
-        /// "SuppressVendorsWithZeroActivity" replaces "Print1099VendorsOnly".
+        /// The options are the texts frmReportVendorActivity matches, each ended by '|': "1099
+        /// Vendors Only" and "Suppress Zero Accounts". Both checked send both.
         /// </summary>
         string getTheOptionsChosen()
         {
             string optionschosen = string.Empty;
             if (chkBoxPrint1099VendorsOnly.Checked == true)
-                optionschosen = "Print1099VendorsOnly";
+                optionschosen = "1099 Vendors Only|";
             if (chkBoxSuppressVendorsWithZeroActivity.Checked == true)
-                optionschosen = "SuppressVendorsWithZeroActivity";
+                optionschosen += "Suppress Zero Accounts|";
 
             return optionschosen;
         }
@@ -650,23 +650,23 @@ namespace WindowsApplication_GL.Presentation_Layer
                 {
                     userOptions.startAccountNumber = gcoas[0].headerAccount;
                     userOptions.endAccountNumber = gcoas[11].totalAccount;
-                    userOptions.reportName = "Vendor Activity";
+                    userOptions.reportName = "Total";
                 }
                 else if ((cmbDebitAccount.Text != string.Empty) && (cmbCreditAccount.Text == string.Empty))
                 {
-                    userOptions.reportName = "Vendor Activity When Credit Account Default";
+                    userOptions.reportName = "In-State";
                     userOptions.startAccountNumber = float.Parse(cmbDebitAccount.Text);
                     userOptions.endAccountNumber = userOptions.startAccountNumber;                   
                 }
                 else if ((cmbDebitAccount.Text == string.Empty) && (cmbCreditAccount.Text != string.Empty))
                 {
-                    userOptions.reportName = "Vendor Activity When Debit Account Default";
+                    userOptions.reportName = "Out-State";
                     userOptions.startAccountNumber = float.Parse(cmbCreditAccount.Text);
                     userOptions.endAccountNumber = userOptions.startAccountNumber;
                 }
                 else
                 {
-                    userOptions.reportName = "VendorActivity";
+                    userOptions.reportName = "Debit/Credit Balance";
                     userOptions.startAccountNumber = float.Parse(cmbDebitAccount.Text);
                     userOptions.endAccountNumber = float.Parse(cmbCreditAccount.Text);
                 }
