@@ -70,9 +70,7 @@ namespace GL.Tests
             balances.Dispose();
             using (MyDatabaseContext db = company.Db())
             {
-                GL_Ledger old = db.GL_Ledger.Single(l => l.VendorItemDesc == "Last year's sale");
-                db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == old.Id));
-                db.GL_Ledger.DeleteOnSubmit(old);
+                GLCompany.RemoveEntries(db, "Last year's sale");
                 db.SubmitChanges();
             }
             Assert.Contains("2025", years);

@@ -94,6 +94,16 @@ namespace GL.Tests
             PostEntry(db, new DateTime(2026, 6, 15), "June rent", 7510, 1010, 400m);
         }
 
+        /// <summary>Deletes the entries with these descriptions and their lines; the caller submits.</summary>
+        public static void RemoveEntries(MyDatabaseContext db, params string[] descriptions)
+        {
+            foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => descriptions.Contains(l.VendorItemDesc)).ToList())
+            {
+                db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
+                db.GL_Ledger.DeleteOnSubmit(ledger);
+            }
+        }
+
         public static void PostEntry(MyDatabaseContext db, DateTime date, string description, double debit, double credit, decimal amount)
         {
             GL_Ledger ledger = new GL_Ledger { EntryDate = date, VendorItemDesc = description, TotalAmount = amount, CheckNumber = "", CreateDate = date };

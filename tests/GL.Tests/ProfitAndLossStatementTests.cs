@@ -115,7 +115,7 @@ namespace GL.Tests
             {
                 using (MyDatabaseContext db = company.Db())
                 {
-                    RemoveEntries(db, "May goods", "May interest");
+                    GLCompany.RemoveEntries(db, "May goods", "May interest");
                     db.SubmitChanges();
                 }
             }
@@ -145,7 +145,7 @@ namespace GL.Tests
                 using (MyDatabaseContext db = company.Db())
                 {
                     db.GL_Setup.Single().CreditFirstByDefault = false;
-                    RemoveEntries(db, "June interest");
+                    GLCompany.RemoveEntries(db, "June interest");
                     db.SubmitChanges();
                 }
             }
@@ -204,7 +204,7 @@ namespace GL.Tests
             {
                 using (MyDatabaseContext db = company.Db())
                 {
-                    RemoveEntries(db, "May sale", "May 2025 sale");
+                    GLCompany.RemoveEntries(db, "May sale", "May 2025 sale");
                     db.SubmitChanges();
                 }
             }
@@ -239,7 +239,7 @@ namespace GL.Tests
                 using (MyDatabaseContext db = company.Db())
                 {
                     db.GL_Setup.Single().CreditFirstByDefault = false;
-                    RemoveEntries(db, "June interest");
+                    GLCompany.RemoveEntries(db, "June interest");
                     db.SubmitChanges();
                 }
             }
@@ -321,7 +321,7 @@ namespace GL.Tests
             using (MyDatabaseContext db = company.Db())
             {
                 db.GL_Setup.Single().PrintInventoryPL = false;
-                RemoveEntries(db, "Stock bought");
+                GLCompany.RemoveEntries(db, "Stock bought");
                 db.SubmitChanges();
                 db.GL_ChartOfAccounts.DeleteAllOnSubmit(db.GL_ChartOfAccounts.Where(c => accounts.Contains(c.Id)));
                 db.SubmitChanges();
@@ -335,16 +335,6 @@ namespace GL.Tests
             report.GetType().GetField("datesByPeriod", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(report, GLCompany.Call(report, "setPeriodDates", options));
             GLCompany.Call(report, loadData, options);
             return (List<ReportPLComparativeTable>)GLCompany.Call(report, "buildDataForComparativePLReport", options);
-        }
-
-        /// <summary>Deletes the entries with these descriptions and their lines; the caller submits.</summary>
-        private static void RemoveEntries(MyDatabaseContext db, params string[] descriptions)
-        {
-            foreach (GL_Ledger ledger in db.GL_Ledger.Where(l => descriptions.Contains(l.VendorItemDesc)).ToList())
-            {
-                db.GL_LedgerDetails.DeleteAllOnSubmit(db.GL_LedgerDetails.Where(d => d.IdLedger == ledger.Id));
-                db.GL_Ledger.DeleteOnSubmit(ledger);
-            }
         }
 
         private void SetConsolidateThru(double account, double thru)
